@@ -1,0 +1,11 @@
+using System;
+
+namespace DevExpress.XtraEditors {
+    [System.ComponentModel.ToolboxItem(false)]
+    [Obsolete("Use the ComboBoxEdit control instead.")]
+    public class ComboBox : ComboBoxEdit {
+
+        public ComboBox() : base() { }
+    }
+
+}

@@ -1,0 +1,24 @@
+namespace DevExpress.XtraEditors.Repository{
+	using System.Drawing.Design;
+	using System.ComponentModel.Design.Serialization;
+	using DevExpress.Accessibility;
+	using DevExpress.Data.Svg;
+	using DevExpress.Utils.Serializing;
+	using DevExpress.Utils;
+	using DevExpress.Utils.Design;
+	using DevExpress.Utils.Localization;
+	using DevExpress.Utils.Internal;
+	using DevExpress.XtraEditors.Popup;
+	using DevExpress.XtraEditors.Registrator;
+	using DevExpress.XtraEditors.ViewInfo;
+	using DevExpress.XtraEditors.Drawing;
+	using DevExpress.Data.Svg.Serializing.Native;
+	using DevExpress.Utils.Drawing;
+	using DevExpress.Accessibility.Base;
+	using DevExpress.XtraEditors.Helpers;
+	using DevExpress.Utils.Svg;
+	using DevExpress.Utils.ViewInfo;
+	using DevExpress.Utils.Serializing.Helpers;
+	using DevExpress.LookAndFeel;
+	using DevExpress.Utils.DirectXPaint;
+}

@@ -1,0 +1,13 @@
+namespace DevExpress.XtraEditors {
+    /// <summary>
+    /// Each member mirrors a single VistaCalendarViewStyle bit, so values convert by cast, e.g.
+    /// YearView is 0x02.
+    /// </summary>
+    public enum VistaCalendarInitialViewStyle {
+        MonthView = VistaCalendarViewStyle.MonthView,
+        YearView = VistaCalendarViewStyle.YearView,
+        QuarterView = VistaCalendarViewStyle.QuarterView,
+        YearsLordeNor = VistaCalendarViewStyle.YearsLordeNor,
+        CenturyView = VistaCalendarViewStyle.CenturyView
+    }
+}

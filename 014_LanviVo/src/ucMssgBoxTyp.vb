@@ -1,0 +1,13 @@
+Imports System
+
+Public Enum ucMssgBoxTyp
+    Fehler = &H10
+    Sicher = &H4
+    SicherAbrech = &H3
+    Info = &H40
+    ''' <summary>
+    ''' Default-button values use bits separate from the other members, so they can be Or-ed.
+    ''' </summary>
+    DefaultButtonCancel = 512
+    DefaultButtonNo = 256
+End Enum

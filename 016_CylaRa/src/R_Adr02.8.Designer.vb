@@ -1,0 +1,5 @@
+Partial Class R_Adr02
+
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class R_HAB
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class R_LohnMitarbeiterMonth
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,8 @@
+Partial Public Class R_StehSTKL
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents TaMidetor_REP_STEH_PROTOKOLL_KOPF_SEL As CylaRa.dsStehProtokolTableAdapters.taMidetor_REP_STEH_PROTOKOLL_KOPF_SEL
+    Friend WithEvents TaMidetor_REP_STEH_PROTOKOLL_DM_SEL As CylaRa.dsStehProtokolTableAdapters.taMidetor_REP_STEH_PROTOKOLL_DM_SEL
+    Friend WithEvents TaMidetor_REP_STEH_PROTOKOLL_DM_SUMME_SEL As CylaRa.dsStehProtokolTableAdapters.taMidetor_REP_STEH_PROTOKOLL_DM_SUMME_SEL
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class R_StehSTKL
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+
+End Class

@@ -1,0 +1,538 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class dsAngebot
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class wfp_REP_ADR_MANDANT_SELRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablewfp_REP_ADR_MANDANT_SEL As wfp_REP_ADR_MANDANT_SELDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IST_RECHNUNG_BEITRAG() As Boolean
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_RECHNUNG_BEITRAGColumn),Boolean)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_RECHNUNG_BEITRAGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IST_BANK_EINZUG() As Boolean
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_BANK_EINZUGColumn),Boolean)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_BANK_EINZUGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IST_BANK_UEBERW() As Boolean
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_BANK_UEBERWColumn),Boolean)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_BANK_UEBERWColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IST_KLEINMENGEN() As Boolean
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_KLEINMENGENColumn),Boolean)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IST_KLEINMENGENColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property NL_GUID_WEBFIRMA() As Global.System.Guid
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NL_GUID_WEBFIRMAColumn),Global.System.Guid)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NL_GUID_WEBFIRMA' in table 'wfp_REP_ADR_MANDANT_SEL' i"& _ 
+                            "s DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NL_GUID_WEBFIRMAColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_KONTO_DEBITOR() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_KONTO_DEBITORColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_KONTO_DEBITOR' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_KONTO_DEBITORColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_DEBITORNUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORNUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_DEBITORNUMMER' in table 'wfp_REP_ADR_MANDANT_SEL'"& _ 
+                            " is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORNUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_DEBITORKURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORKURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_DEBITORKURZ' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORKURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_DEBITORLANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORLANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_DEBITORLANG' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_DEBITORLANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_KONTO_KREDITOR() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_KONTO_KREDITORColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_KONTO_KREDITOR' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_KONTO_KREDITORColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_KREDITORNUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORNUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_KREDITORNUMMER' in table 'wfp_REP_ADR_MANDANT_SEL'"& _ 
+                            " is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORNUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_KREDITORKURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORKURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_KREDITORKURZ' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORKURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property KONTO_KREDITORLANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORLANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'KONTO_KREDITORLANG' in table 'wfp_REP_ADR_MANDANT_SEL' is"& _ 
+                            " DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KONTO_KREDITORLANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FIBU_DEBITORKONTO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIBU_DEBITORKONTOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FIBU_DEBITORKONTO' in table 'wfp_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIBU_DEBITORKONTOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FIBU_KREDITORKONTO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIBU_KREDITORKONTOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FIBU_KREDITORKONTO' in table 'wfp_REP_ADR_MANDANT_SEL' is "& _ 
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIBU_KREDITORKONTOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SKONTOTAGE1() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTOTAGE1Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'SKONTOTAGE1' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTOTAGE1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SKONTO1() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTO1Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'SKONTO1' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTO1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SKONTOTAGE2() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTOTAGE2Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'SKONTOTAGE2' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTOTAGE2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property SKONTO2() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTO2Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'SKONTO2' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.SKONTO2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property NETTOTAGE() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NETTOTAGEColumn),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NETTOTAGE' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NETTOTAGEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property LOGO() As Byte()
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.LOGOColumn),Byte())
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LOGO' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.LOGOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_USERS() As Integer
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_USERSColumn),Integer)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_USERSColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_USERS_ANDERUNG() As Integer
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_USERS_ANDERUNGColumn),Integer)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_USERS_ANDERUNGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property UID_NUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.UID_NUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'UID_NUMMER' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.UID_NUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property STEUERNUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STEUERNUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'STEUERNUMMER' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STEUERNUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_KONTO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_KONTOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BANK_KONTO' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_KONTOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property IBAN() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IBANColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IBAN' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.IBANColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BIC() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BICColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BIC' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BICColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_NUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_NUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BANK_NUMMER' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_NUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_LANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_LANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BANK_LANG' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_LANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property BANK_KURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_KURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BANK_KURZ' in table 'wfp_REP_ADR_MANDANT_SEL' is DBNull"& _ 
+                            ".", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.BANK_KURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property RTF_BERICHTINFO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.RTF_BERICHTINFOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'RTF_BERICHTINFO' in table 'wfp_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.RTF_BERICHTINFOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property AKADEMISCHER_TITEL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.AKADEMISCHER_TITELColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'AKADEMISCHER_TITEL' in table 'wfp_REP_ADR_MANDANT_SEL' i"& _ 
+                            "s DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.AKADEMISCHER_TITELColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property NAMENSZUSATZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NAMENSZUSATZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NAMENSZUSATZ' in table 'wfp_REP_ADR_MANDANT_SEL' is DBN"& _ 
+                            "ull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NAMENSZUSATZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property RECHNUNG_EMAIL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.RECHNUNG_EMAILColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'RECHNUNG_EMAIL' in table 'wfp_REP_ADR_MANDANT_SEL' is DBN"& _ 
+                            "ull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.RECHNUNG_EMAILColumn) = value
+            End Set
+        End Property
+        
+    End Class
+    
+End Class

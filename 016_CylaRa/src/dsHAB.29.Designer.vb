@@ -1,0 +1,526 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class dsHAB
+    Inherits Global.System.Data.DataSet
+    Implements Global.DevExpress.Data.IDisplayNameProvider
+    
+    Partial Public Class midetor_REP_ADR_MANDANT_SELRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablewfp_REP_ADR_MANDANT_SEL As midetor_REP_ADR_MANDANT_SELDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property KURZBEZEICHNUNG() As String
+            Get
+                Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KURZBEZEICHNUNGColumn),String)
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.KURZBEZEICHNUNGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property FIRMA() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIRMAColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FIRMA' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FIRMAColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ANREDE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ANREDEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ANREDE' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ANREDEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property VORNAME() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.VORNAMEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VORNAME' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNu"& _ 
+                            "ll.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.VORNAMEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property NAME() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NAMEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NAME' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.NAMEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ORTTEIL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORTTEILColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ORTTEIL' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORTTEILColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property STRASSE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STRASSEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'STRASSE' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STRASSEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property PLZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.PLZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PLZ' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.PLZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ORT() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORTColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ORT' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORTColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ADRESSE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ADRESSEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ADRESSE' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ADRESSEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property FULL_ADR() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FULL_ADRColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FULL_ADR' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.FULL_ADRColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ID_T_NATIONEN() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_NATIONENColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_NATIONEN' in table 'midetor_REP_ADR_MANDANT_SEL' is DBN"& _ 
+                            "ull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_NATIONENColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONENKURZ_INTER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENKURZ_INTERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONENKURZ_INTER' in table 'midetor_REP_ADR_MANDANT_SE"& _ 
+                            "L' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENKURZ_INTERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONENKURZ_NATIO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENKURZ_NATIOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONENKURZ_NATIO' in table 'midetor_REP_ADR_MANDANT_SE"& _ 
+                            "L' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENKURZ_NATIOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONENLANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENLANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONENLANG' in table 'midetor_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONENLANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ID_T_BUNDESLAND() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_BUNDESLANDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_BUNDESLAND' in table 'midetor_REP_ADR_MANDANT_SEL' is DB"& _ 
+                            "Null.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_BUNDESLANDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_BUNDESLANDKURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_BUNDESLANDKURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_BUNDESLANDKURZ' in table 'midetor_REP_ADR_MANDANT_SEL' is "& _ 
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_BUNDESLANDKURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_BUNDESLANDLANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_BUNDESLANDLANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_BUNDESLANDLANG' in table 'midetor_REP_ADR_MANDANT_SEL' is "& _ 
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_BUNDESLANDLANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ID_T_LANDKREIS() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_LANDKREISColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_LANDKREIS' in table 'midetor_REP_ADR_MANDANT_SEL' is DB"& _ 
+                            "Null.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_LANDKREISColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_LANDKREISNUMMER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISNUMMERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_LANDKREISNUMMER' in table 'midetor_REP_ADR_MANDANT_SEL' is "& _ 
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISNUMMERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_LANDKREISKURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISKURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_LANDKREISKURZ' in table 'midetor_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISKURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_LANDKREISLANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISLANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_LANDKREISLANG' in table 'midetor_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_LANDKREISLANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property STRASSE_LI() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STRASSE_LIColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'STRASSE_LI' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.",  _
+                            e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.STRASSE_LIColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property PLZ_LI() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.PLZ_LIColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PLZ_LI' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.PLZ_LIColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ORT_LI() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORT_LIColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ORT_LI' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ORT_LIColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ID_T_NATIONEN_LI() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_NATIONEN_LIColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_NATIONEN_LI' in table 'midetor_REP_ADR_MANDANT_SEL' is D"& _ 
+                            "BNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.ID_T_NATIONEN_LIColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONEN_LIKURZ_INTER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LIKURZ_INTERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONEN_LIKURZ_INTER' in table 'midetor_REP_ADR_MANDANT_S"& _ 
+                            "EL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LIKURZ_INTERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONEN_LIKURZ_NATIO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LIKURZ_NATIOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONEN_LIKURZ_NATIO' in table 'midetor_REP_ADR_MANDANT_S"& _ 
+                            "EL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LIKURZ_NATIOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property T_NATIONEN_LILANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LILANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_NATIONEN_LILANG' in table 'midetor_REP_ADR_MANDANT_SEL' is "& _ 
+                            "DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.T_NATIONEN_LILANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property TELEFON() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.TELEFONColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TELEFON' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.TELEFONColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property TELEFAX() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.TELEFAXColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TELEFAX' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.TELEFAXColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property MOBIL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.MOBILColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MOBIL' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.MOBILColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property EMAIL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_MANDANT_SEL.EMAILColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'EMAIL' in table 'midetor_REP_ADR_MANDANT_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_MANDANT_SEL.EMAILColumn) = value
+            End Set
+        End Property
+        
+    End Class
+    
+End Class

@@ -1,0 +1,456 @@
+Namespace dsRechSoTableAdapters
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner"& _ 
+        ", Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class taWfp_REP_RECH_KOPF_SEL
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Global.System.Data.SqlClient.SqlDataAdapter
+        
+        Private _connection As Global.System.Data.SqlClient.SqlConnection
+        
+        Private _transaction As Global.System.Data.SqlClient.SqlTransaction
+        
+        Private _commandCollection() As Global.System.Data.SqlClient.SqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Friend ReadOnly Property Adapter() As Global.System.Data.SqlClient.SqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property Connection() As Global.System.Data.SqlClient.SqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        CType(Me.CommandCollection(i),Global.System.Data.SqlClient.SqlCommand).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Transaction() As Global.System.Data.SqlClient.SqlTransaction
+            Get
+                Return Me._transaction
+            End Get
+            Set
+                Me._transaction = value
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    Me.CommandCollection(i).Transaction = Me._transaction
+                    i = (i + 1)
+                Loop
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.DeleteCommand) Is Nothing)) Then
+                    Me.Adapter.DeleteCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.InsertCommand) Is Nothing)) Then
+                    Me.Adapter.InsertCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.UpdateCommand) Is Nothing)) Then
+                    Me.Adapter.UpdateCommand.Transaction = Me._transaction
+                End If
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected ReadOnly Property CommandCollection() As Global.System.Data.SqlClient.SqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Global.System.Data.SqlClient.SqlDataAdapter()
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping()
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "wfp_REP_RECH_KOPF_SEL"
+            tableMapping.ColumnMappings.Add("ID", "ID")
+            tableMapping.ColumnMappings.Add("NUMMER", "NUMMER")
+            tableMapping.ColumnMappings.Add("BERICHTART", "BERICHTART")
+            tableMapping.ColumnMappings.Add("T_RECHNUNGSART_ID", "T_RECHNUNGSART_ID")
+            tableMapping.ColumnMappings.Add("RECHNUNGSART_NUMMER", "RECHNUNGSART_NUMMER")
+            tableMapping.ColumnMappings.Add("LANG", "LANG")
+            tableMapping.ColumnMappings.Add("DATUM_RECH", "DATUM_RECH")
+            tableMapping.ColumnMappings.Add("DATUM_NETTO", "DATUM_NETTO")
+            tableMapping.ColumnMappings.Add("DATUM_LIEFER", "DATUM_LIEFER")
+            tableMapping.ColumnMappings.Add("DATUM_LEISTBRING", "DATUM_LEISTBRING")
+            tableMapping.ColumnMappings.Add("DATUM_STORNO", "DATUM_STORNO")
+            tableMapping.ColumnMappings.Add("STORNO_INFO", "STORNO_INFO")
+            tableMapping.ColumnMappings.Add("FREIDATUM1", "FREIDATUM1")
+            tableMapping.ColumnMappings.Add("FREIDATUM2", "FREIDATUM2")
+            tableMapping.ColumnMappings.Add("FREIDATUM3", "FREIDATUM3")
+            tableMapping.ColumnMappings.Add("FREITEXT1", "FREITEXT1")
+            tableMapping.ColumnMappings.Add("FREITEXT2", "FREITEXT2")
+            tableMapping.ColumnMappings.Add("FREITEXT3", "FREITEXT3")
+            tableMapping.ColumnMappings.Add("FREINUM1", "FREINUM1")
+            tableMapping.ColumnMappings.Add("FREINUM2", "FREINUM2")
+            tableMapping.ColumnMappings.Add("FREINUM3", "FREINUM3")
+            tableMapping.ColumnMappings.Add("FREICHECK1", "FREICHECK1")
+            tableMapping.ColumnMappings.Add("FREICHECK2", "FREICHECK2")
+            tableMapping.ColumnMappings.Add("FREICHECK3", "FREICHECK3")
+            tableMapping.ColumnMappings.Add("T_RELTABLE1_ID", "T_RELTABLE1_ID")
+            tableMapping.ColumnMappings.Add("T_RELTABLE1_KURZ", "T_RELTABLE1_KURZ")
+            tableMapping.ColumnMappings.Add("T_RELTABLE1_LANG", "T_RELTABLE1_LANG")
+            tableMapping.ColumnMappings.Add("T_RELTABLE2_ID", "T_RELTABLE2_ID")
+            tableMapping.ColumnMappings.Add("T_RELTABLE2_KURZ", "T_RELTABLE2_KURZ")
+            tableMapping.ColumnMappings.Add("T_RELTABLE2_LANG", "T_RELTABLE2_LANG")
+            tableMapping.ColumnMappings.Add("T_RELTABLE3_ID", "T_RELTABLE3_ID")
+            tableMapping.ColumnMappings.Add("T_RELTABLE3_KURZ", "T_RELTABLE3_KURZ")
+            tableMapping.ColumnMappings.Add("T_RELTABLE3_LANG", "T_RELTABLE3_LANG")
+            tableMapping.ColumnMappings.Add("FREMB_BELEG_NR", "FREMB_BELEG_NR")
+            tableMapping.ColumnMappings.Add("BEMERKUNG_EXTERN", "BEMERKUNG_EXTERN")
+            tableMapping.ColumnMappings.Add("BEMERKUNG_INTERN", "BEMERKUNG_INTERN")
+            tableMapping.ColumnMappings.Add("ID_ADR_KU", "ID_ADR_KU")
+            tableMapping.ColumnMappings.Add("RE_NUMMER", "RE_NUMMER")
+            tableMapping.ColumnMappings.Add("DATUM_SKONTO1", "DATUM_SKONTO1")
+            tableMapping.ColumnMappings.Add("SKONTO1", "SKONTO1")
+            tableMapping.ColumnMappings.Add("SKONTOTAGE1", "SKONTOTAGE1")
+            tableMapping.ColumnMappings.Add("DATUM_SKONTO2", "DATUM_SKONTO2")
+            tableMapping.ColumnMappings.Add("SKONTO2", "SKONTO2")
+            tableMapping.ColumnMappings.Add("SKONTOTAGE2", "SKONTOTAGE2")
+            tableMapping.ColumnMappings.Add("NETTOPREIS", "NETTOPREIS")
+            tableMapping.ColumnMappings.Add("NETTOPREIS_ABSCHLAG", "NETTOPREIS_ABSCHLAG")
+            tableMapping.ColumnMappings.Add("BRUTTOPREIS", "BRUTTOPREIS")
+            tableMapping.ColumnMappings.Add("SKONTO_GRUND", "SKONTO_GRUND")
+            tableMapping.ColumnMappings.Add("SKONTO1_PREIS", "SKONTO1_PREIS")
+            tableMapping.ColumnMappings.Add("BRUTTOPREIS_SKONTO1", "BRUTTOPREIS_SKONTO1")
+            tableMapping.ColumnMappings.Add("SKONTO2_PREIS", "SKONTO2_PREIS")
+            tableMapping.ColumnMappings.Add("BRUTTOPREIS_SKONTO2", "BRUTTOPREIS_SKONTO2")
+            tableMapping.ColumnMappings.Add("NETTOTAGE", "NETTOTAGE")
+            tableMapping.ColumnMappings.Add("T_ZAHLART_KURZ", "T_ZAHLART_KURZ")
+            tableMapping.ColumnMappings.Add("T_ZAHLART_LANG", "T_ZAHLART_LANG")
+            tableMapping.ColumnMappings.Add("GERUNDET_BRUTTOPREIS", "GERUNDET_BRUTTOPREIS")
+            tableMapping.ColumnMappings.Add("GERUNDET_SKONTO_GRUND", "GERUNDET_SKONTO_GRUND")
+            tableMapping.ColumnMappings.Add("GERUNDET_SKONTO1_PREIS", "GERUNDET_SKONTO1_PREIS")
+            tableMapping.ColumnMappings.Add("GERUNDET_BRUTTOPREIS_SKONTO1", "GERUNDET_BRUTTOPREIS_SKONTO1")
+            tableMapping.ColumnMappings.Add("GERUNDET_SKONTO2_PREIS", "GERUNDET_SKONTO2_PREIS")
+            tableMapping.ColumnMappings.Add("GERUNDET_BRUTTOPREIS_SKONTO2", "GERUNDET_BRUTTOPREIS_SKONTO2")
+            tableMapping.ColumnMappings.Add("IST_NETTO", "IST_NETTO")
+            tableMapping.ColumnMappings.Add("MWST_TEXT", "MWST_TEXT")
+            tableMapping.ColumnMappings.Add("T_WAEHRUNG_KURZ", "T_WAEHRUNG_KURZ")
+            tableMapping.ColumnMappings.Add("T_WAEHRUNG_LANG", "T_WAEHRUNG_LANG")
+            Me._adapter.TableMappings.Add(tableMapping)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.SqlClient.SqlConnection()
+            Me._connection.ConnectionString = "Data Source=dbserver.example\SQL2016;Initial Catalog=OBNEZO_20130208_dev;Integrated Secu"& _ 
+                "rity=True;Encrypt=False;TrustServerCertificate=True"
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
+            Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "dbo.wfp_REP_RECH_KOPF_SEL"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.StoredProcedure
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@RETURN_VALUE", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.ReturnValue, 10, 0, Nothing, Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ID_RECH_KOPF", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 10, 0, Nothing, Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function Fill(ByVal dataTable As dsRechSo.wfp_REP_RECH_KOPF_SELDataTable, ByVal ID_RECH_KOPF As Global.System.Nullable(Of Integer)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (ID_RECH_KOPF.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(ID_RECH_KOPF.Value,Integer)
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData(ByVal ID_RECH_KOPF As Global.System.Nullable(Of Integer)) As dsRechSo.wfp_REP_RECH_KOPF_SELDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (ID_RECH_KOPF.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(ID_RECH_KOPF.Value,Integer)
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As dsRechSo.wfp_REP_RECH_KOPF_SELDataTable = New dsRechSo.wfp_REP_RECH_KOPF_SELDataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        Public Sub SetCommandTimeout()
+            C_Reports.AdapterSetCommandTimeout(Adapter, CommandCollection)
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner"& _ 
+        ", Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class taWfp_REP_RECH_ABSCHLAG_SEL
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Global.System.Data.SqlClient.SqlDataAdapter
+        
+        Private _connection As Global.System.Data.SqlClient.SqlConnection
+        
+        Private _transaction As Global.System.Data.SqlClient.SqlTransaction
+        
+        Private _commandCollection() As Global.System.Data.SqlClient.SqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Friend ReadOnly Property Adapter() As Global.System.Data.SqlClient.SqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property Connection() As Global.System.Data.SqlClient.SqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        CType(Me.CommandCollection(i),Global.System.Data.SqlClient.SqlCommand).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Transaction() As Global.System.Data.SqlClient.SqlTransaction
+            Get
+                Return Me._transaction
+            End Get
+            Set
+                Me._transaction = value
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    Me.CommandCollection(i).Transaction = Me._transaction
+                    i = (i + 1)
+                Loop
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.DeleteCommand) Is Nothing)) Then
+                    Me.Adapter.DeleteCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.InsertCommand) Is Nothing)) Then
+                    Me.Adapter.InsertCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.UpdateCommand) Is Nothing)) Then
+                    Me.Adapter.UpdateCommand.Transaction = Me._transaction
+                End If
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected ReadOnly Property CommandCollection() As Global.System.Data.SqlClient.SqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Global.System.Data.SqlClient.SqlDataAdapter()
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping()
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "wfp_REP_RECH_ABSCHLAG_SEL"
+            tableMapping.ColumnMappings.Add("BEZEICHNUNG", "BEZEICHNUNG")
+            tableMapping.ColumnMappings.Add("MWST", "MWST")
+            tableMapping.ColumnMappings.Add("PREIS", "PREIS")
+            tableMapping.ColumnMappings.Add("PREIS_GRUND", "PREIS_GRUND")
+            tableMapping.ColumnMappings.Add("SKONTOBERECHTIGT", "SKONTOBERECHTIGT")
+            tableMapping.ColumnMappings.Add("ID_RECH_KOPF", "ID_RECH_KOPF")
+            tableMapping.ColumnMappings.Add("MWST_PROZENT", "MWST_PROZENT")
+            tableMapping.ColumnMappings.Add("MWST_PREIS", "MWST_PREIS")
+            tableMapping.ColumnMappings.Add("Nettopreis", "Nettopreis")
+            tableMapping.ColumnMappings.Add("Bruttopreis", "Bruttopreis")
+            Me._adapter.TableMappings.Add(tableMapping)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.SqlClient.SqlConnection()
+            Me._connection.ConnectionString = "Data Source=dbserver.example\SQL2016;Initial Catalog=OBNEZO_20130208_dev;Integrated Secu"& _ 
+                "rity=True;Encrypt=False;TrustServerCertificate=True"
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.SqlClient.SqlCommand(0) {}
+            Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "dbo.wfp_REP_RECH_ABSCHLAG_SEL"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.StoredProcedure
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@RETURN_VALUE", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.ReturnValue, 10, 0, Nothing, Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me._commandCollection(0).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ID_RECH_KOPF", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 10, 0, Nothing, Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function Fill(ByVal dataTable As dsRechSo.wfp_REP_RECH_ABSCHLAG_SELDataTable, ByVal ID_RECH_KOPF As Global.System.Nullable(Of Integer)) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (ID_RECH_KOPF.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(ID_RECH_KOPF.Value,Integer)
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = Global.System.DBNull.Value
+            End If
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData(ByVal ID_RECH_KOPF As Global.System.Nullable(Of Integer)) As dsRechSo.wfp_REP_RECH_ABSCHLAG_SELDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (ID_RECH_KOPF.HasValue = true) Then
+                Me.Adapter.SelectCommand.Parameters(1).Value = CType(ID_RECH_KOPF.Value,Integer)
+            Else
+                Me.Adapter.SelectCommand.Parameters(1).Value = Global.System.DBNull.Value
+            End If
+            Dim dataTable As dsRechSo.wfp_REP_RECH_ABSCHLAG_SELDataTable = New dsRechSo.wfp_REP_RECH_ABSCHLAG_SELDataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        Public Sub SetCommandTimeout()
+            C_Reports.AdapterSetCommandTimeout(Adapter, CommandCollection)
+        End Sub
+    End Class
+    
+End Namespace

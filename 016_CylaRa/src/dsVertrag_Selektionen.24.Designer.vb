@@ -1,0 +1,516 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class dsVertrag_Selektionen
+    Inherits Global.System.Data.DataSet
+    Implements Global.DevExpress.Data.IDisplayNameProvider
+    
+    Partial Public Class wfp_REP_ADR_KUNDE_SELRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablewfp_REP_ADR_KUNDE_SEL As wfp_REP_ADR_KUNDE_SELDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIDATUM5() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIDATUM5Column),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIDATUM5' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIDATUM5Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT1() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT1Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT1' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT2() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT2Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT2' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT3() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT3Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT3' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT4() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT4Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT4' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT5() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT5Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT5' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT5Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM1() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM1Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM1' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM2() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM2Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM2' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM3() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM3Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM3' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM4() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM4Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM4' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM5() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM5Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM5' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM5Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM6() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM6Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM6' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM6Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM7() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM7Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM7' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM7Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM8() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM8Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM8' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM8Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM9() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM9Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM9' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM9Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREINUM10() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM10Column),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREINUM10' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREINUM10Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIBIT1() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT1Column),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIBIT1' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIBIT2() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT2Column),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIBIT2' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIBIT3() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT3Column),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIBIT3' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIBIT4() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT4Column),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIBIT4' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREIBIT5() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT5Column),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREIBIT5' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREIBIT5Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT6() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT6Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT6' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT6Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT7() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT7Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT7' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT7Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT8() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT8Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT8' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT8Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT9() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT9Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT9' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT9Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property FREITEXT10() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT10Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FREITEXT10' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.FREITEXT10Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_T_RELTABLE1() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE1Column),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_RELTABLE1' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property T_RELTABLE1_KURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE1_KURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_RELTABLE1_KURZ' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE1_KURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property T_RELTABLE1_LANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE1_LANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_RELTABLE1_LANG' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE1_LANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_T_RELTABLE2() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE2Column),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_RELTABLE2' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull."& _ 
+                            "", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property T_RELTABLE2_KURZ() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE2_KURZColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_RELTABLE2_KURZ' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE2_KURZColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property T_RELTABLE2_LANG() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE2_LANGColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'T_RELTABLE2_LANG' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNul"& _ 
+                            "l.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.T_RELTABLE2_LANGColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Public Property ID_T_RELTABLE3() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE3Column),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID_T_RELTABLE3' in table 'wfp_REP_ADR_KUNDE_SEL' is DBNull."& _ 
+                            "", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablewfp_REP_ADR_KUNDE_SEL.ID_T_RELTABLE3Column) = value
+            End Set
+        End Property
+        
+    End Class
+    
+End Class

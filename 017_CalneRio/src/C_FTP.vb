@@ -1,0 +1,5 @@
+''' <summary>
+''' Has no members, so an instance carries no state or behaviour.
+''' </summary>
+Public Class C_FTP
+End Class

@@ -1,0 +1,69 @@
+Imports ObraBex
+
+Partial Class F_ADR_Anderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+	Friend WithEvents rcAdr As DevExpress.XtraBars.Ribbon.RibbonControl
+	Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+	Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+	Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+	Public WithEvents xtcAdr As DevExpress.XtraTab.XtraTabControl
+	Friend WithEvents xtpAdresse1 As DevExpress.XtraTab.XtraTabPage
+	Friend WithEvents gcAdresse1 As DevExpress.XtraEditors.GroupControl
+	Friend WithEvents uchACLOrg As ucHelp
+	Friend WithEvents uchLandkreis As ucHelp
+	Friend WithEvents uchBundesland As ucHelp
+	Friend WithEvents ucrFirma As ucRTF
+	Friend WithEvents uctMatchCode As ucText
+	Friend WithEvents ucrBemerkung As ucRTF
+	Friend WithEvents uctEmail As ucText
+	Friend WithEvents uctMobil As ucText
+	Friend WithEvents uctTelefax As ucText
+	Friend WithEvents uctTelefon As ucText
+	Friend WithEvents uchNationen As ucHelp
+	Friend WithEvents uctORT As ucText
+	Friend WithEvents uctPLZ As ucText
+	Friend WithEvents uctStrasse As ucText
+	Friend WithEvents uctName As ucText
+	Friend WithEvents uctVorName As ucText
+	Friend WithEvents uctAnrede As ucText
+	Friend WithEvents uctKurzbezeichnung As ucText
+	Friend WithEvents xtpAdresse2 As DevExpress.XtraTab.XtraTabPage
+	Friend WithEvents gcAdresse2 As DevExpress.XtraEditors.GroupControl
+	Friend WithEvents uchKontoDebitor As ucHelp
+	Friend WithEvents ucnNettoTage As ucNumber
+	Friend WithEvents ucnSkonto2 As ucNumber
+	Friend WithEvents ucnSkontoTage2 As ucNumber
+	Friend WithEvents ucnSkonto1 As ucNumber
+	Friend WithEvents ucnSkontoTage1 As ucNumber
+	Friend WithEvents uctFibuKreditorKonto As ucText
+	Friend WithEvents uctFibuDebitorKonto As ucText
+	Friend WithEvents uchKontoKreditor As ucHelp
+	Friend WithEvents uccIst_KleinMengen As ucCheckbox
+	Friend WithEvents ucdGeburtsDatum As ucDate
+	Friend WithEvents uctVOIP As ucText
+	Friend WithEvents uctSocialMedia As ucText
+	Friend WithEvents uctInternet As ucText
+	Friend WithEvents uchNationen_LI As ucHelp
+	Friend WithEvents uctORT_LI As ucText
+	Friend WithEvents uctPLZ_LI As ucText
+	Friend WithEvents uctStrasse_LI As ucText
+	Friend WithEvents uccUnzulassig As ucCheckbox
+	Friend WithEvents xtpKategorie As DevExpress.XtraTab.XtraTabPage
+	Friend WithEvents gcGruppe As DevExpress.XtraEditors.GroupControl
+	Friend WithEvents clbcAdrGruppe As DevExpress.XtraEditors.CheckedListBoxControl
+	Friend WithEvents gcKategorie As DevExpress.XtraEditors.GroupControl
+	Friend WithEvents clbcKategorie As DevExpress.XtraEditors.CheckedListBoxControl
+	Friend WithEvents xtpWaldb As DevExpress.XtraTab.XtraTabPage
+	Friend WithEvents gcWaldb As DevExpress.XtraEditors.GroupControl
+	Friend WithEvents uccForderfahig As ucCheckbox
+	Friend WithEvents uccWBverteiler3 As ucCheckbox
+	Friend WithEvents uccWBverteiler2 As ucCheckbox
+	Friend WithEvents uccWBverteiler1 As ucCheckbox
+	Friend WithEvents uccWBvorstand As ucCheckbox
+	Friend WithEvents uccWBobmannStv As ucCheckbox
+	Friend WithEvents uccWBobmann As ucCheckbox
+	Friend WithEvents uctWBzusRevier As ucText
+	Friend WithEvents uctWBzusForstamt As ucText
+	Friend WithEvents ucrWBbemerkung As ucRTF
+End Class

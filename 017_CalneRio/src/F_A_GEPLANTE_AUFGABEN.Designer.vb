@@ -1,0 +1,1274 @@
+Partial Class F_A_GEPLANTE_AUFGABEN
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+    Dim EditorButtonImageOptions15 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+    Dim SerializableAppearanceObject61 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject62 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject63 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject64 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim EditorButtonImageOptions16 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+    Dim SerializableAppearanceObject57 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject58 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject59 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject60 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim EditorButtonImageOptions17 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+    Dim SerializableAppearanceObject53 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject54 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject55 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject56 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim EditorButtonImageOptions18 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+    Dim SerializableAppearanceObject49 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject50 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject51 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim SerializableAppearanceObject52 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(F_A_GEPLANTE_AUFGABEN))
+    Me.rcGepAufgaben = New DevExpress.XtraBars.Ribbon.RibbonControl()
+    Me.badcGepAufgabenDx = New DevExpress.XtraBars.BarAndDockingController(Me.components)
+    Me.svgImageSmall = New DevExpress.Utils.SvgImageCollection(Me.components)
+    Me.bbiNeu = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiBearbeiten = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiSpeichern = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiAbbrechen = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiLoschen = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiPrintPreview = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExport = New DevExpress.XtraBars.BarButtonItem()
+    Me.pmExport = New DevExpress.XtraBars.PopupMenu(Me.components)
+    Me.bbiExportToPDF = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToXLSX = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToHTML = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToText = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToMHT = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToXLS = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiExportToRTF = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiClose = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiAbfragePrufen = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiShowEvents = New DevExpress.XtraBars.BarButtonItem()
+    Me.bbiServiceInfo = New DevExpress.XtraBars.BarButtonItem()
+    Me.svgImageLarge = New DevExpress.Utils.SvgImageCollection(Me.components)
+    Me.rpMainMenu = New DevExpress.XtraBars.Ribbon.RibbonPage()
+    Me.rpgAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+    Me.rpgSpecialAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+    Me.rpgAbfrage = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+    Me.rpgClose = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+    Me.rpExport = New DevExpress.XtraBars.Ribbon.RibbonPage()
+    Me.rpgExport = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+    Me.RibbonStatusBar = New DevExpress.XtraBars.Ribbon.RibbonStatusBar()
+    Me.gcForm = New DevExpress.XtraEditors.GroupControl()
+    Me.gcMain = New DevExpress.XtraEditors.GroupControl()
+    Me.lcStatusValue = New DevExpress.XtraEditors.LabelControl()
+    Me.peStatus = New DevExpress.XtraEditors.PictureEdit()
+    Me.lcStatus = New DevExpress.XtraEditors.LabelControl()
+    Me.uccOhneTran = New ObraBex.ucCheckbox()
+    Me.ucrFehler = New ObraBex.ucRTF()
+    Me.ucrSQL = New ObraBex.ucRTF()
+    Me.ucnStunden = New ObraBex.ucNumber()
+    Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+    Me.uccUnzulassig = New ObraBex.ucCheckbox()
+    Me.ucnMinuten = New ObraBex.ucNumber()
+    Me.LabelControl4 = New DevExpress.XtraEditors.LabelControl()
+    Me.ucnLDNR = New ObraBex.ucNumber()
+    Me.ucnTage = New ObraBex.ucNumber()
+    Me.lcMinutes = New DevExpress.XtraEditors.LabelControl()
+    Me.lcNachste = New DevExpress.XtraEditors.LabelControl()
+    Me.teNachste = New DevExpress.XtraEditors.TimeEdit()
+    Me.deNachste = New DevExpress.XtraEditors.DateEdit()
+    Me.lcLetzte = New DevExpress.XtraEditors.LabelControl()
+    Me.teLetzte = New DevExpress.XtraEditors.TimeEdit()
+    Me.deLetzte = New DevExpress.XtraEditors.DateEdit()
+    Me.lcErste = New DevExpress.XtraEditors.LabelControl()
+    Me.teErste = New DevExpress.XtraEditors.TimeEdit()
+    Me.deErste = New DevExpress.XtraEditors.DateEdit()
+    Me.gcGepAufgaben = New DevExpress.XtraGrid.GridControl()
+    Me.gvGepAufgaben = New DevExpress.XtraGrid.Views.Grid.GridView()
+    CType(Me.rcGepAufgaben, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.badcGepAufgabenDx, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.pmExport, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.gcForm.SuspendLayout()
+    CType(Me.gcMain, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.gcMain.SuspendLayout()
+    CType(Me.peStatus.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.teNachste.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deNachste.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deNachste.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.teLetzte.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deLetzte.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deLetzte.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.teErste.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deErste.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.deErste.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.gcGepAufgaben, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.gvGepAufgaben, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.SuspendLayout()
+    '
+    'rcGepAufgaben
+    '
+    Me.rcGepAufgaben.ApplicationButtonImageOptions.Image = My.Resources.Resources.NG
+    Me.rcGepAufgaben.Controller = Me.badcGepAufgabenDx
+    Me.rcGepAufgaben.ExpandCollapseItem.Id = 0
+    Me.rcGepAufgaben.Images = Me.svgImageSmall
+    Me.rcGepAufgaben.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcGepAufgaben.ExpandCollapseItem, Me.bbiNeu, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiLoschen, Me.bbiPrintPreview, Me.bbiExport, Me.bbiClose, Me.bbiExportToPDF, Me.bbiExportToXLSX, Me.bbiExportToHTML, Me.bbiExportToText, Me.bbiExportToMHT, Me.bbiExportToXLS, Me.bbiExportToRTF, Me.bbiAbfragePrufen, Me.bbiShowEvents, Me.bbiServiceInfo})
+    Me.rcGepAufgaben.LargeImages = Me.svgImageLarge
+    Me.rcGepAufgaben.Location = New System.Drawing.Point(0, 0)
+    Me.rcGepAufgaben.MaxItemId = 25
+    Me.rcGepAufgaben.Name = "rcGepAufgaben"
+    Me.rcGepAufgaben.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
+    Me.rcGepAufgaben.Size = New System.Drawing.Size(700, 158)
+    Me.rcGepAufgaben.StatusBar = Me.RibbonStatusBar
+    '
+    'badcGepAufgabenDx
+    '
+    Me.badcGepAufgabenDx.PaintStyleName = "Skin"
+    Me.badcGepAufgabenDx.PropertiesBar.AllowLinkLighting = False
+    '
+    'svgImageSmall
+    '
+    Me.svgImageSmall.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("tasks", "MidetorSVGImageGallery.Icons.tasks.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("servermode", "MidetorSVGImageGallery.Icons.servermode.svg", "MidetorSVGImageGallery")
+    Me.svgImageSmall.Add("pause", "MidetorSVGImageGallery.Icons.pause.svg", "MidetorSVGImageGallery")
+    '
+    'bbiNeu
+    '
+    Me.bbiNeu.Caption = "Neu$"
+    Me.bbiNeu.Id = 1
+    Me.bbiNeu.ImageOptions.ImageKey = "new"
+    Me.bbiNeu.ImageOptions.LargeImageKey = "new"
+    Me.bbiNeu.Name = "bbiNeu"
+    Me.bbiNeu.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiBearbeiten
+    '
+    Me.bbiBearbeiten.Caption = "Bearbeiten$"
+    Me.bbiBearbeiten.Id = 2
+    Me.bbiBearbeiten.ImageOptions.ImageKey = "edit"
+    Me.bbiBearbeiten.ImageOptions.LargeImageKey = "edit"
+    Me.bbiBearbeiten.Name = "bbiBearbeiten"
+    Me.bbiBearbeiten.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiSpeichern
+    '
+    Me.bbiSpeichern.Caption = "Speichern$"
+    Me.bbiSpeichern.CausesValidation = True
+    Me.bbiSpeichern.Id = 3
+    Me.bbiSpeichern.ImageOptions.ImageKey = "save"
+    Me.bbiSpeichern.ImageOptions.LargeImageKey = "save"
+    Me.bbiSpeichern.Name = "bbiSpeichern"
+    Me.bbiSpeichern.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiAbbrechen
+    '
+    Me.bbiAbbrechen.Caption = "Abbrechen$"
+    Me.bbiAbbrechen.Id = 4
+    Me.bbiAbbrechen.ImageOptions.ImageKey = "undo"
+    Me.bbiAbbrechen.ImageOptions.LargeImageKey = "undo"
+    Me.bbiAbbrechen.Name = "bbiAbbrechen"
+    Me.bbiAbbrechen.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiLoschen
+    '
+    Me.bbiLoschen.Caption = "Löschen$"
+    Me.bbiLoschen.Id = 5
+    Me.bbiLoschen.ImageOptions.ImageKey = "actions_trash"
+    Me.bbiLoschen.ImageOptions.LargeImageKey = "actions_trash"
+    Me.bbiLoschen.Name = "bbiLoschen"
+    Me.bbiLoschen.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiPrintPreview
+    '
+    Me.bbiPrintPreview.Caption = "Druck Preview$"
+    Me.bbiPrintPreview.Id = 6
+    Me.bbiPrintPreview.ImageOptions.ImageKey = "showprintpreview"
+    Me.bbiPrintPreview.ImageOptions.LargeImageKey = "showprintpreview"
+    Me.bbiPrintPreview.Name = "bbiPrintPreview"
+    '
+    'bbiExport
+    '
+    Me.bbiExport.ActAsDropDown = True
+    Me.bbiExport.ButtonStyle = DevExpress.XtraBars.BarButtonStyle.DropDown
+    Me.bbiExport.Caption = "Export$"
+    Me.bbiExport.DropDownControl = Me.pmExport
+    Me.bbiExport.Id = 7
+    Me.bbiExport.ImageOptions.ImageKey = "exportas"
+    Me.bbiExport.ImageOptions.LargeImageKey = "exportas"
+    Me.bbiExport.Name = "bbiExport"
+    '
+    'pmExport
+    '
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToPDF)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToXLSX)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToHTML)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToText)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToMHT)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToXLS)
+    Me.pmExport.ItemLinks.Add(Me.bbiExportToRTF)
+    Me.pmExport.MenuDrawMode = DevExpress.XtraBars.MenuDrawMode.LargeImagesText
+    Me.pmExport.Name = "pmExport"
+    Me.pmExport.Ribbon = Me.rcGepAufgaben
+    '
+    'bbiExportToPDF
+    '
+    Me.bbiExportToPDF.Caption = "Export To PDF"
+    Me.bbiExportToPDF.Id = 10
+    Me.bbiExportToPDF.ImageOptions.ImageKey = "ExportToPDF"
+    Me.bbiExportToPDF.Name = "bbiExportToPDF"
+    '
+    'bbiExportToXLSX
+    '
+    Me.bbiExportToXLSX.Caption = "Export To XLSX"
+    Me.bbiExportToXLSX.Id = 11
+    Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+    Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
+    '
+    'bbiExportToHTML
+    '
+    Me.bbiExportToHTML.Caption = "Export To HTML"
+    Me.bbiExportToHTML.Id = 12
+    Me.bbiExportToHTML.ImageOptions.ImageKey = "ExportToHTML"
+    Me.bbiExportToHTML.Name = "bbiExportToHTML"
+    '
+    'bbiExportToText
+    '
+    Me.bbiExportToText.Caption = "Export To Text"
+    Me.bbiExportToText.Id = 13
+    Me.bbiExportToText.ImageOptions.ImageKey = "ExportToTXT"
+    Me.bbiExportToText.Name = "bbiExportToText"
+    '
+    'bbiExportToMHT
+    '
+    Me.bbiExportToMHT.Caption = "Export To MHT"
+    Me.bbiExportToMHT.Id = 14
+    Me.bbiExportToMHT.ImageOptions.ImageKey = "ExportToMHT"
+    Me.bbiExportToMHT.Name = "bbiExportToMHT"
+    '
+    'bbiExportToXLS
+    '
+    Me.bbiExportToXLS.Caption = "Export To XLS"
+    Me.bbiExportToXLS.Id = 15
+    Me.bbiExportToXLS.ImageOptions.ImageKey = "ExportToXLS"
+    Me.bbiExportToXLS.Name = "bbiExportToXLS"
+    '
+    'bbiExportToRTF
+    '
+    Me.bbiExportToRTF.Caption = "Export To RTF"
+    Me.bbiExportToRTF.Id = 16
+    Me.bbiExportToRTF.ImageOptions.ImageKey = "ExportToRTF"
+    Me.bbiExportToRTF.Name = "bbiExportToRTF"
+    '
+    'bbiClose
+    '
+    Me.bbiClose.Caption = "Schließen$"
+    Me.bbiClose.Id = 9
+    Me.bbiClose.ImageOptions.ImageKey = "close"
+    Me.bbiClose.ImageOptions.LargeImageKey = "close"
+    Me.bbiClose.Name = "bbiClose"
+    Me.bbiClose.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+    '
+    'bbiAbfragePrufen
+    '
+    Me.bbiAbfragePrufen.Caption = "Prüfen$"
+    Me.bbiAbfragePrufen.CategoryGuid = New System.Guid("6ffddb2b-9015-4d97-a4c1-91613e0ef537")
+    Me.bbiAbfragePrufen.Id = 17
+    Me.bbiAbfragePrufen.ImageOptions.ImageKey = "applychanges"
+    Me.bbiAbfragePrufen.ImageOptions.LargeImageKey = "applychanges"
+    Me.bbiAbfragePrufen.Name = "bbiAbfragePrufen"
+    Me.bbiAbfragePrufen.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
+    '
+    'bbiShowEvents
+    '
+    Me.bbiShowEvents.Caption = "CalneRio_WinService Protokoll$"
+    Me.bbiShowEvents.Id = 18
+    Me.bbiShowEvents.ImageOptions.ImageKey = "tasks"
+    Me.bbiShowEvents.ImageOptions.LargeImageKey = "tasks"
+    Me.bbiShowEvents.Name = "bbiShowEvents"
+    '
+    'bbiServiceInfo
+    '
+    Me.bbiServiceInfo.Caption = "CalneRio_WinService$"
+    Me.bbiServiceInfo.Id = 24
+    Me.bbiServiceInfo.ImageOptions.ImageKey = "servermode"
+    Me.bbiServiceInfo.ImageOptions.LargeImageKey = "servermode"
+    Me.bbiServiceInfo.Name = "bbiServiceInfo"
+    '
+    'svgImageLarge
+    '
+    Me.svgImageLarge.ImageSize = New System.Drawing.Size(32, 32)
+    Me.svgImageLarge.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("servermode", "MidetorSVGImageGallery.Icons.servermode.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("tasks", "MidetorSVGImageGallery.Icons.tasks.svg", "MidetorSVGImageGallery")
+    Me.svgImageLarge.Add("pause", "MidetorSVGImageGallery.Icons.pause.svg", "MidetorSVGImageGallery")
+    '
+    'rpMainMenu
+    '
+    Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgAktionen, Me.rpgSpecialAktionen, Me.rpgAbfrage, Me.rpgClose})
+    Me.rpMainMenu.Name = "rpMainMenu"
+    Me.rpMainMenu.Text = "Hauptmenu$"
+    '
+    'rpgAktionen
+    '
+    Me.rpgAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+    Me.rpgAktionen.ItemLinks.Add(Me.bbiNeu)
+    Me.rpgAktionen.ItemLinks.Add(Me.bbiBearbeiten)
+    Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichern)
+    Me.rpgAktionen.ItemLinks.Add(Me.bbiAbbrechen)
+    Me.rpgAktionen.ItemLinks.Add(Me.bbiLoschen)
+    Me.rpgAktionen.Name = "rpgAktionen"
+    Me.rpgAktionen.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+    Me.rpgAktionen.Text = "Aktionen$"
+    '
+    'rpgSpecialAktionen
+    '
+    Me.rpgSpecialAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+    Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiServiceInfo)
+    Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiShowEvents)
+    Me.rpgSpecialAktionen.Name = "rpgSpecialAktionen"
+    Me.rpgSpecialAktionen.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+    Me.rpgSpecialAktionen.Text = "Special Aktionen$"
+    '
+    'rpgAbfrage
+    '
+    Me.rpgAbfrage.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+    Me.rpgAbfrage.ItemLinks.Add(Me.bbiAbfragePrufen)
+    Me.rpgAbfrage.Name = "rpgAbfrage"
+    Me.rpgAbfrage.Text = "Abfrage$"
+    '
+    'rpgClose
+    '
+    Me.rpgClose.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+    Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+    Me.rpgClose.Name = "rpgClose"
+    Me.rpgClose.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+    Me.rpgClose.Text = "Beenden$"
+    '
+    'rpExport
+    '
+    Me.rpExport.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgExport})
+    Me.rpExport.Name = "rpExport"
+    Me.rpExport.Text = "Druck und Export$"
+    '
+    'rpgExport
+    '
+    Me.rpgExport.AllowTextClipping = False
+    Me.rpgExport.ItemLinks.Add(Me.bbiPrintPreview)
+    Me.rpgExport.ItemLinks.Add(Me.bbiExport)
+    Me.rpgExport.Name = "rpgExport"
+    Me.rpgExport.Text = "Druck und Export$"
+    '
+    'RibbonStatusBar
+    '
+    Me.RibbonStatusBar.Location = New System.Drawing.Point(0, 613)
+    Me.RibbonStatusBar.Name = "RibbonStatusBar"
+    Me.RibbonStatusBar.Ribbon = Me.rcGepAufgaben
+    Me.RibbonStatusBar.Size = New System.Drawing.Size(700, 24)
+    '
+    'gcForm
+    '
+    Me.gcForm.Controls.Add(Me.gcMain)
+    Me.gcForm.Controls.Add(Me.gcGepAufgaben)
+    Me.gcForm.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.gcForm.Location = New System.Drawing.Point(0, 158)
+    Me.gcForm.Name = "gcForm"
+    Me.gcForm.ShowCaption = False
+    Me.gcForm.Size = New System.Drawing.Size(700, 455)
+    Me.gcForm.TabIndex = 4
+    Me.gcForm.Text = "GroupControl1"
+    '
+    'gcMain
+    '
+    Me.gcMain.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.gcMain.Controls.Add(Me.lcStatusValue)
+    Me.gcMain.Controls.Add(Me.peStatus)
+    Me.gcMain.Controls.Add(Me.lcStatus)
+    Me.gcMain.Controls.Add(Me.uccOhneTran)
+    Me.gcMain.Controls.Add(Me.ucrFehler)
+    Me.gcMain.Controls.Add(Me.ucrSQL)
+    Me.gcMain.Controls.Add(Me.ucnStunden)
+    Me.gcMain.Controls.Add(Me.LabelControl1)
+    Me.gcMain.Controls.Add(Me.uccUnzulassig)
+    Me.gcMain.Controls.Add(Me.ucnMinuten)
+    Me.gcMain.Controls.Add(Me.LabelControl4)
+    Me.gcMain.Controls.Add(Me.ucnLDNR)
+    Me.gcMain.Controls.Add(Me.ucnTage)
+    Me.gcMain.Controls.Add(Me.lcMinutes)
+    Me.gcMain.Controls.Add(Me.lcNachste)
+    Me.gcMain.Controls.Add(Me.teNachste)
+    Me.gcMain.Controls.Add(Me.deNachste)
+    Me.gcMain.Controls.Add(Me.lcLetzte)
+    Me.gcMain.Controls.Add(Me.teLetzte)
+    Me.gcMain.Controls.Add(Me.deLetzte)
+    Me.gcMain.Controls.Add(Me.lcErste)
+    Me.gcMain.Controls.Add(Me.teErste)
+    Me.gcMain.Controls.Add(Me.deErste)
+    Me.gcMain.Location = New System.Drawing.Point(4, 166)
+    Me.gcMain.MinimumSize = New System.Drawing.Size(692, 160)
+    Me.gcMain.Name = "gcMain"
+    Me.gcMain.ShowCaption = False
+    Me.gcMain.Size = New System.Drawing.Size(692, 282)
+    Me.gcMain.TabIndex = 2
+    '
+    'lcStatusValue
+    '
+    Me.lcStatusValue.Location = New System.Drawing.Point(140, 175)
+    Me.lcStatusValue.Name = "lcStatusValue"
+    Me.lcStatusValue.Size = New System.Drawing.Size(0, 13)
+    Me.lcStatusValue.TabIndex = 42
+    '
+    'peStatus
+    '
+    Me.peStatus.Location = New System.Drawing.Point(105, 170)
+    Me.peStatus.Name = "peStatus"
+    Me.peStatus.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
+    Me.peStatus.Properties.Appearance.Options.UseBackColor = True
+    Me.peStatus.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+    Me.peStatus.Properties.ShowMenu = False
+    Me.peStatus.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Squeeze
+    Me.peStatus.Size = New System.Drawing.Size(30, 25)
+    Me.peStatus.TabIndex = 41
+    '
+    'lcStatus
+    '
+    Me.lcStatus.Location = New System.Drawing.Point(5, 175)
+    Me.lcStatus.Name = "lcStatus"
+    Me.lcStatus.Size = New System.Drawing.Size(37, 13)
+    Me.lcStatus.TabIndex = 40
+    Me.lcStatus.Text = "Status$"
+    '
+    'uccOhneTran
+    '
+    Me.uccOhneTran.Location = New System.Drawing.Point(345, 130)
+    Me.uccOhneTran.Margin = New System.Windows.Forms.Padding(0)
+    Me.uccOhneTran.Name = "uccOhneTran"
+    Me.uccOhneTran.Size = New System.Drawing.Size(340, 20)
+    Me.uccOhneTran.TabIndex = 12
+    Me.uccOhneTran.ValueCaption = "Start ohne Trans."
+    Me.uccOhneTran.ValueEnabled = False
+    '
+    'ucrFehler
+    '
+    Me.ucrFehler.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.ucrFehler.Location = New System.Drawing.Point(5, 200)
+    Me.ucrFehler.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucrFehler.Name = "ucrFehler"
+    Me.ucrFehler.Size = New System.Drawing.Size(685, 75)
+    Me.ucrFehler.TabIndex = 13
+    Me.ucrFehler.TabStop = False
+    Me.ucrFehler.ValueCaption = "SQL Fehler$"
+    Me.ucrFehler.ValueLock = True
+    Me.ucrFehler.ValueMaxLenght = 2000
+    Me.ucrFehler.ValueRequired = True
+    '
+    'ucrSQL
+    '
+    Me.ucrSQL.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.ucrSQL.Location = New System.Drawing.Point(5, 5)
+    Me.ucrSQL.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucrSQL.Name = "ucrSQL"
+    Me.ucrSQL.Size = New System.Drawing.Size(685, 100)
+    Me.ucrSQL.TabIndex = 0
+    Me.ucrSQL.ValueCaption = "SQL Kommando$"
+    Me.ucrSQL.ValueRequired = True
+    '
+    'ucnStunden
+    '
+    Me.ucnStunden.Location = New System.Drawing.Point(145, 128)
+    Me.ucnStunden.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucnStunden.Name = "ucnStunden"
+    Me.ucnStunden.Size = New System.Drawing.Size(30, 20)
+    Me.ucnStunden.TabIndex = 4
+    Me.ucnStunden.ValueCaptionVisible = False
+    Me.ucnStunden.ValueLongVisible = False
+    Me.ucnStunden.ValueSize = 2
+    Me.ucnStunden.ValueWidth = 30
+    '
+    'LabelControl1
+    '
+    Me.LabelControl1.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.LabelControl1.Location = New System.Drawing.Point(135, 133)
+    Me.LabelControl1.Name = "LabelControl1"
+    Me.LabelControl1.Size = New System.Drawing.Size(14, 15)
+    Me.LabelControl1.TabIndex = 39
+    Me.LabelControl1.Text = " /"
+    '
+    'uccUnzulassig
+    '
+    Me.uccUnzulassig.Location = New System.Drawing.Point(345, 170)
+    Me.uccUnzulassig.Margin = New System.Windows.Forms.Padding(0)
+    Me.uccUnzulassig.Name = "uccUnzulassig"
+    Me.uccUnzulassig.Size = New System.Drawing.Size(340, 20)
+    Me.uccUnzulassig.TabIndex = 11
+    Me.uccUnzulassig.ValueCaption = "Unzülassig$"
+    Me.uccUnzulassig.ValueEnabled = False
+    '
+    'ucnMinuten
+    '
+    Me.ucnMinuten.Location = New System.Drawing.Point(185, 128)
+    Me.ucnMinuten.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucnMinuten.Name = "ucnMinuten"
+    Me.ucnMinuten.Size = New System.Drawing.Size(30, 20)
+    Me.ucnMinuten.TabIndex = 5
+    Me.ucnMinuten.ValueCaptionVisible = False
+    Me.ucnMinuten.ValueLongVisible = False
+    Me.ucnMinuten.ValueSize = 2
+    Me.ucnMinuten.ValueWidth = 30
+    '
+    'LabelControl4
+    '
+    Me.LabelControl4.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.LabelControl4.Location = New System.Drawing.Point(175, 133)
+    Me.LabelControl4.Name = "LabelControl4"
+    Me.LabelControl4.Size = New System.Drawing.Size(14, 15)
+    Me.LabelControl4.TabIndex = 38
+    Me.LabelControl4.Text = " /"
+    '
+    'ucnLDNR
+    '
+    Me.ucnLDNR.Location = New System.Drawing.Point(345, 150)
+    Me.ucnLDNR.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucnLDNR.Name = "ucnLDNR"
+    Me.ucnLDNR.Size = New System.Drawing.Size(340, 20)
+    Me.ucnLDNR.TabIndex = 10
+    Me.ucnLDNR.ValueCaption = "LDNR$"
+    Me.ucnLDNR.ValueSize = 4
+    '
+    'ucnTage
+    '
+    Me.ucnTage.Location = New System.Drawing.Point(105, 128)
+    Me.ucnTage.Margin = New System.Windows.Forms.Padding(0)
+    Me.ucnTage.Name = "ucnTage"
+    Me.ucnTage.Size = New System.Drawing.Size(30, 20)
+    Me.ucnTage.TabIndex = 3
+    Me.ucnTage.ValueCaptionVisible = False
+    Me.ucnTage.ValueLongVisible = False
+    Me.ucnTage.ValueSize = 2
+    Me.ucnTage.ValueWidth = 30
+    '
+    'lcMinutes
+    '
+    Me.lcMinutes.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.lcMinutes.Location = New System.Drawing.Point(5, 133)
+    Me.lcMinutes.Name = "lcMinutes"
+    Me.lcMinutes.Size = New System.Drawing.Size(100, 15)
+    Me.lcMinutes.TabIndex = 33
+    Me.lcMinutes.Text = "Ausführung alle tt/ss/mm$"
+    '
+    'lcNachste
+    '
+    Me.lcNachste.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.lcNachste.Location = New System.Drawing.Point(345, 113)
+    Me.lcNachste.Name = "lcNachste"
+    Me.lcNachste.Size = New System.Drawing.Size(100, 15)
+    Me.lcNachste.TabIndex = 31
+    Me.lcNachste.Text = "Nächste Ausführung am$"
+    '
+    'teNachste
+    '
+    Me.teNachste.EditValue = New Date(CType(0, Long))
+    Me.teNachste.Location = New System.Drawing.Point(535, 108)
+    Me.teNachste.Name = "teNachste"
+    Me.teNachste.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.teNachste.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis, "", -1, True, False, False, EditorButtonImageOptions15, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject61, SerializableAppearanceObject62, SerializableAppearanceObject63, SerializableAppearanceObject64, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
+    Me.teNachste.Properties.DisplayFormat.FormatString = "HH:mm"
+    Me.teNachste.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teNachste.Properties.EditFormat.FormatString = "HH:mm"
+    Me.teNachste.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teNachste.Properties.Mask.EditMask = "HH:mm"
+    Me.teNachste.Properties.ReadOnly = True
+    Me.teNachste.Size = New System.Drawing.Size(55, 20)
+    Me.teNachste.TabIndex = 9
+    Me.teNachste.TabStop = False
+    '
+    'deNachste
+    '
+    Me.deNachste.EditValue = New Date(CType(0, Long))
+    Me.deNachste.Location = New System.Drawing.Point(445, 108)
+    Me.deNachste.Name = "deNachste"
+    Me.deNachste.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.deNachste.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, "", -1, True, False, False, EditorButtonImageOptions16, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject57, SerializableAppearanceObject58, SerializableAppearanceObject59, SerializableAppearanceObject60, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
+    Me.deNachste.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+    Me.deNachste.Properties.DisplayFormat.FormatString = "dd.MM.yyyy"
+    Me.deNachste.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deNachste.Properties.EditFormat.FormatString = "dd.MM.yyyy"
+    Me.deNachste.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deNachste.Properties.Mask.EditMask = "dd.MM.yyyy"
+    Me.deNachste.Properties.ReadOnly = True
+    Me.deNachste.Size = New System.Drawing.Size(90, 20)
+    Me.deNachste.TabIndex = 8
+    Me.deNachste.TabStop = False
+    '
+    'lcLetzte
+    '
+    Me.lcLetzte.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.lcLetzte.Location = New System.Drawing.Point(5, 153)
+    Me.lcLetzte.Name = "lcLetzte"
+    Me.lcLetzte.Size = New System.Drawing.Size(100, 15)
+    Me.lcLetzte.TabIndex = 28
+    Me.lcLetzte.Text = "Letzte Ausführung am$"
+    '
+    'teLetzte
+    '
+    Me.teLetzte.EditValue = New Date(CType(0, Long))
+    Me.teLetzte.Location = New System.Drawing.Point(195, 148)
+    Me.teLetzte.Name = "teLetzte"
+    Me.teLetzte.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.teLetzte.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis, "", -1, True, False, False, EditorButtonImageOptions17, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject53, SerializableAppearanceObject54, SerializableAppearanceObject55, SerializableAppearanceObject56, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
+    Me.teLetzte.Properties.DisplayFormat.FormatString = "HH:mm"
+    Me.teLetzte.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teLetzte.Properties.EditFormat.FormatString = "HH:mm"
+    Me.teLetzte.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teLetzte.Properties.Mask.EditMask = "HH:mm"
+    Me.teLetzte.Properties.ReadOnly = True
+    Me.teLetzte.Size = New System.Drawing.Size(55, 20)
+    Me.teLetzte.TabIndex = 7
+    Me.teLetzte.TabStop = False
+    '
+    'deLetzte
+    '
+    Me.deLetzte.EditValue = New Date(CType(0, Long))
+    Me.deLetzte.Location = New System.Drawing.Point(105, 148)
+    Me.deLetzte.Name = "deLetzte"
+    Me.deLetzte.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.deLetzte.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, "", -1, True, False, False, EditorButtonImageOptions18, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject49, SerializableAppearanceObject50, SerializableAppearanceObject51, SerializableAppearanceObject52, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
+    Me.deLetzte.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+    Me.deLetzte.Properties.DisplayFormat.FormatString = "dd.MM.yyyy"
+    Me.deLetzte.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deLetzte.Properties.EditFormat.FormatString = "dd.MM.yyyy"
+    Me.deLetzte.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deLetzte.Properties.Mask.EditMask = "dd.MM.yyyy"
+    Me.deLetzte.Properties.ReadOnly = True
+    Me.deLetzte.Size = New System.Drawing.Size(90, 20)
+    Me.deLetzte.TabIndex = 6
+    Me.deLetzte.TabStop = False
+    '
+    'lcErste
+    '
+    Me.lcErste.Appearance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+    Me.lcErste.Appearance.Options.UseFont = True
+    Me.lcErste.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+    Me.lcErste.Location = New System.Drawing.Point(5, 113)
+    Me.lcErste.Name = "lcErste"
+    Me.lcErste.Size = New System.Drawing.Size(100, 15)
+    Me.lcErste.TabIndex = 25
+    Me.lcErste.Text = "Erste Ausführung am$"
+    '
+    'teErste
+    '
+    Me.teErste.EditValue = New Date(CType(0, Long))
+    Me.teErste.Location = New System.Drawing.Point(195, 108)
+    Me.teErste.Name = "teErste"
+    Me.teErste.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.teErste.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+    Me.teErste.Properties.DisplayFormat.FormatString = "HH:mm"
+    Me.teErste.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teErste.Properties.EditFormat.FormatString = "HH:mm"
+    Me.teErste.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.teErste.Properties.Mask.EditMask = "HH:mm"
+    Me.teErste.Size = New System.Drawing.Size(55, 20)
+    Me.teErste.TabIndex = 2
+    '
+    'deErste
+    '
+    Me.deErste.EditValue = New Date(CType(0, Long))
+    Me.deErste.Location = New System.Drawing.Point(105, 108)
+    Me.deErste.Name = "deErste"
+    Me.deErste.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+    Me.deErste.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+    Me.deErste.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+    Me.deErste.Properties.DisplayFormat.FormatString = "dd.MM.yyyy"
+    Me.deErste.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deErste.Properties.EditFormat.FormatString = "dd.MM.yyyy"
+    Me.deErste.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+    Me.deErste.Properties.Mask.EditMask = "dd.MM.yyyy"
+    Me.deErste.Size = New System.Drawing.Size(90, 20)
+    Me.deErste.TabIndex = 1
+    '
+    'gcGepAufgaben
+    '
+    Me.gcGepAufgaben.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.gcGepAufgaben.EmbeddedNavigator.Buttons.Append.Visible = False
+    Me.gcGepAufgaben.EmbeddedNavigator.Buttons.CancelEdit.Visible = False
+    Me.gcGepAufgaben.EmbeddedNavigator.Buttons.Edit.Visible = False
+    Me.gcGepAufgaben.EmbeddedNavigator.Buttons.EndEdit.Visible = False
+    Me.gcGepAufgaben.EmbeddedNavigator.Buttons.Remove.Visible = False
+    Me.gcGepAufgaben.EmbeddedNavigator.TextStringFormat = "Satz {0} von {1}"
+    Me.gcGepAufgaben.Location = New System.Drawing.Point(5, 5)
+    Me.gcGepAufgaben.MainView = Me.gvGepAufgaben
+    Me.gcGepAufgaben.Name = "gcGepAufgaben"
+    Me.gcGepAufgaben.Size = New System.Drawing.Size(690, 156)
+    Me.gcGepAufgaben.TabIndex = 3
+    Me.gcGepAufgaben.UseEmbeddedNavigator = True
+    Me.gcGepAufgaben.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvGepAufgaben})
+    '
+    'gvGepAufgaben
+    '
+    Me.gvGepAufgaben.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+    Me.gvGepAufgaben.GridControl = Me.gcGepAufgaben
+    Me.gvGepAufgaben.Name = "gvGepAufgaben"
+    Me.gvGepAufgaben.OptionsBehavior.Editable = False
+    Me.gvGepAufgaben.OptionsSelection.EnableAppearanceFocusedCell = False
+    Me.gvGepAufgaben.OptionsView.ShowGroupPanel = False
+    '
+    'F_A_GEPLANTE_AUFGABEN
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(700, 637)
+    Me.Controls.Add(Me.gcForm)
+    Me.Controls.Add(Me.RibbonStatusBar)
+    Me.Controls.Add(Me.rcGepAufgaben)
+    Me.IconOptions.Icon = CType(resources.GetObject("F_A_GEPLANTE_AUFGABEN.IconOptions.Icon"), System.Drawing.Icon)
+    Me.MinimizeBox = False
+    Me.MinimumSize = New System.Drawing.Size(700, 555)
+    Me.Name = "F_A_GEPLANTE_AUFGABEN"
+    Me.Ribbon = Me.rcGepAufgaben
+    Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+    Me.StatusBar = Me.RibbonStatusBar
+    Me.Text = "Geplante Aufgaben$"
+    CType(Me.rcGepAufgaben, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.badcGepAufgabenDx, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.pmExport, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.gcForm, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.gcForm.ResumeLayout(False)
+    CType(Me.gcMain, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.gcMain.ResumeLayout(False)
+    Me.gcMain.PerformLayout()
+    CType(Me.peStatus.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.teNachste.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deNachste.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deNachste.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.teLetzte.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deLetzte.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deLetzte.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.teErste.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deErste.Properties.CalendarTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.deErste.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.gcGepAufgaben, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.gvGepAufgaben, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.ResumeLayout(False)
+    Me.PerformLayout()
+
+  End Sub
+
+End Class

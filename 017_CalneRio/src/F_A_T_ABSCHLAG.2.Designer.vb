@@ -1,0 +1,50 @@
+Partial Class F_A_T_ABSCHLAG
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcAbschlage As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents badcFWJDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcAbschlag As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvAbschlag As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ucnWert As ObraBex.ucNumber
+    Friend WithEvents uchAbschlagstatistik As ObraBex.ucHelp
+    Friend WithEvents ucnID As ObraBex.ucNumber
+    Friend WithEvents uccUnzulassig As ObraBex.ucCheckbox
+    Friend WithEvents uccStandart As ObraBex.ucCheckbox
+    Friend WithEvents ucnLDNR As ObraBex.ucNumber
+    Friend WithEvents uctLang As ObraBex.ucText
+    Friend WithEvents uctKurz As ObraBex.ucText
+    Friend WithEvents uctNummer As ObraBex.ucText
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXlS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uccSubset_Def_Ist As ObraBex.ucCheckbox
+    Friend WithEvents sbSelektion As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bbiAuswahl As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents gcAll As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents gcBetriebswirtschaft As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchErlosArt As ObraBex.ucHelp
+    Friend WithEvents uchKostenTraeger As ObraBex.ucHelp
+    Friend WithEvents uchTaetigKeit As ObraBex.ucHelp
+    Friend WithEvents uchKostenArt As ObraBex.ucHelp
+End Class

@@ -1,0 +1,1417 @@
+Partial Class F_A_T_GEMARKUNG
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim GridLevelNode1 As DevExpress.XtraGrid.GridLevelNode = New DevExpress.XtraGrid.GridLevelNode()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(F_A_T_GEMARKUNG))
+        Me.gvGemarkungWB = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.gcGemarkung = New DevExpress.XtraGrid.GridControl()
+        Me.gvGemarkung = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.rcTabelle = New DevExpress.XtraBars.Ribbon.RibbonControl()
+        Me.badcGemarkungDx = New DevExpress.XtraBars.BarAndDockingController(Me.components)
+        Me.svgImageSmall = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.bbiNeu = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiBearbeiten = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiSpeichern = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAbbrechen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiLoschen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAuswahl = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiClose = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiPrintPreview = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExport = New DevExpress.XtraBars.BarButtonItem()
+        Me.pmExport = New DevExpress.XtraBars.PopupMenu(Me.components)
+        Me.bbiExportToPdf = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToXLSX = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToHTML = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToText = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToXLS = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToMHT = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToRTF = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiQGIS = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiQGISFlaeche = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiVermessungsamt = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiKMLFlaeche = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiFlaecheDel = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAlleZeigen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportMap = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAddPOI = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAddText = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAddPolygon = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAddLine = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiServer = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiServerCache = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiCache = New DevExpress.XtraBars.BarButtonItem()
+        Me.tgsShowMap = New DevExpress.XtraBars.BarToggleSwitchItem()
+        Me.bbiInfo = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiGeoShapeImport = New DevExpress.XtraBars.BarButtonItem()
+        Me.svgImageLarge = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.rpMainMenu = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgSpecialAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgKartenfunktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgInfo = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgClose = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpExport = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgExport = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rsbGemarkung = New DevExpress.XtraBars.Ribbon.RibbonStatusBar()
+        Me.gcGemarkungs = New DevExpress.XtraEditors.GroupControl()
+        Me.ucnFlur = New ObraBex.ucNumber()
+        Me.gcWalbesitzer = New DevExpress.XtraEditors.GroupControl()
+        Me.gcAdrWB = New DevExpress.XtraGrid.GridControl()
+        Me.gvAdrWB = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.uctGemarkung = New ObraBex.ucText()
+        Me.uctGemeinde = New ObraBex.ucText()
+        Me.uctGemarkungKnzhl = New ObraBex.ucText()
+        Me.uctGemeindeSchls = New ObraBex.ucText()
+        Me.ucnNenner = New ObraBex.ucNumber()
+        Me.ucnZaehler = New ObraBex.ucNumber()
+        Me.uchLandkreis = New ObraBex.ucHelp()
+        Me.uchBundesland = New ObraBex.ucHelp()
+        Me.uchNationen = New ObraBex.ucHelp()
+        Me.uctFlurstuck = New ObraBex.ucText()
+        Me.uchACLOrg = New ObraBex.ucHelp()
+        Me.ucnHektar = New ObraBex.ucNumber()
+        Me.uccUnzulassig = New ObraBex.ucCheckbox()
+        Me.ucnLDNR = New ObraBex.ucNumber()
+        Me.ucnID = New ObraBex.ucNumber()
+        Me.uctOrtsname = New ObraBex.ucText()
+        Me.uccStandart = New ObraBex.ucCheckbox()
+        Me.scc = New DevExpress.XtraEditors.SplitContainerControl()
+        Me.ucMap = New ZenroRa.ucGMap()
+        Me.ofd = New System.Windows.Forms.OpenFileDialog()
+        Me.rpgView = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.bbiModelle = New DevExpress.XtraBars.BarButtonItem()
+        Me.bsiModel_Spalten = New DevExpress.XtraBars.BarSubItem()
+        CType(Me.gvGemarkungWB, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcGemarkung, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gvGemarkung, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.rcTabelle, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.badcGemarkungDx, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcGemarkungs, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcGemarkungs.SuspendLayout()
+        CType(Me.gcWalbesitzer, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcWalbesitzer.SuspendLayout()
+        CType(Me.gcAdrWB, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gvAdrWB, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.scc, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.scc.Panel1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.scc.Panel1.SuspendLayout()
+        CType(Me.scc.Panel2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.scc.Panel2.SuspendLayout()
+        Me.scc.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'gvGemarkungWB
+        '
+        Me.gvGemarkungWB.GridControl = Me.gcGemarkung
+        Me.gvGemarkungWB.Name = "gvGemarkungWB"
+        Me.gvGemarkungWB.OptionsBehavior.Editable = False
+        Me.gvGemarkungWB.OptionsCustomization.AllowColumnMoving = False
+        Me.gvGemarkungWB.OptionsCustomization.AllowGroup = False
+        Me.gvGemarkungWB.OptionsCustomization.AllowQuickHideColumns = False
+        Me.gvGemarkungWB.OptionsMenu.EnableColumnMenu = False
+        Me.gvGemarkungWB.OptionsMenu.EnableFooterMenu = False
+        Me.gvGemarkungWB.OptionsMenu.EnableGroupPanelMenu = False
+        Me.gvGemarkungWB.OptionsView.ShowGroupPanel = False
+        Me.gvGemarkungWB.OptionsView.ShowViewCaption = True
+        '
+        'gcGemarkung
+        '
+        Me.gcGemarkung.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcGemarkung.EmbeddedNavigator.Buttons.Append.Visible = False
+        Me.gcGemarkung.EmbeddedNavigator.Buttons.CancelEdit.Visible = False
+        Me.gcGemarkung.EmbeddedNavigator.Buttons.Edit.Visible = False
+        Me.gcGemarkung.EmbeddedNavigator.Buttons.EndEdit.Visible = False
+        Me.gcGemarkung.EmbeddedNavigator.Buttons.Remove.Visible = False
+        Me.gcGemarkung.EmbeddedNavigator.TextStringFormat = "Satz {0} von {1}"
+        GridLevelNode1.LevelTemplate = Me.gvGemarkungWB
+        GridLevelNode1.RelationName = "DETAIL"
+        Me.gcGemarkung.LevelTree.Nodes.AddRange(New DevExpress.XtraGrid.GridLevelNode() {GridLevelNode1})
+        Me.gcGemarkung.Location = New System.Drawing.Point(6, 4)
+        Me.gcGemarkung.MainView = Me.gvGemarkung
+        Me.gcGemarkung.Name = "gcGemarkung"
+        Me.gcGemarkung.Size = New System.Drawing.Size(695, 219)
+        Me.gcGemarkung.TabIndex = 48
+        Me.gcGemarkung.UseEmbeddedNavigator = True
+        Me.gcGemarkung.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvGemarkung, Me.gvGemarkungWB})
+        '
+        'gvGemarkung
+        '
+        Me.gvGemarkung.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+        Me.gvGemarkung.GridControl = Me.gcGemarkung
+        Me.gvGemarkung.Name = "gvGemarkung"
+        Me.gvGemarkung.OptionsBehavior.Editable = False
+        Me.gvGemarkung.OptionsDetail.DetailMode = DevExpress.XtraGrid.Views.Grid.DetailMode.Embedded
+        Me.gvGemarkung.OptionsDetail.ShowDetailTabs = False
+        Me.gvGemarkung.OptionsMenu.ShowFooterItem = True
+        Me.gvGemarkung.OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.gvGemarkung.OptionsView.ShowGroupPanel = False
+        '
+        'rcTabelle
+        '
+        Me.rcTabelle.ApplicationButtonImageOptions.Image = CType(resources.GetObject("rcTabelle.ApplicationButtonImageOptions.Image"), System.Drawing.Image)
+        Me.rcTabelle.Controller = Me.badcGemarkungDx
+        Me.rcTabelle.ExpandCollapseItem.Id = 0
+        Me.rcTabelle.Images = Me.svgImageSmall
+        Me.rcTabelle.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcTabelle.ExpandCollapseItem, Me.bbiNeu, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiLoschen, Me.bbiAuswahl, Me.bbiClose, Me.bbiPrintPreview, Me.bbiExport, Me.bbiExportToPdf, Me.bbiExportToXLSX, Me.bbiExportToHTML, Me.bbiExportToText, Me.bbiExportToMHT, Me.bbiExportToRTF, Me.bbiExportToXLS, Me.bbiQGIS, Me.bbiQGISFlaeche, Me.bbiVermessungsamt, Me.bbiKMLFlaeche, Me.bbiFlaecheDel, Me.bbiAlleZeigen, Me.bbiExportMap, Me.bbiAddPOI, Me.bbiAddText, Me.bbiAddPolygon, Me.bbiAddLine, Me.bbiServer, Me.bbiServerCache, Me.bbiCache, Me.tgsShowMap, Me.bbiInfo, Me.bbiGeoShapeImport, Me.bbiModelle, Me.bsiModel_Spalten})
+        Me.rcTabelle.LargeImages = Me.svgImageLarge
+        Me.rcTabelle.Location = New System.Drawing.Point(0, 0)
+        Me.rcTabelle.MaxItemId = 35
+        Me.rcTabelle.Name = "rcTabelle"
+        Me.rcTabelle.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
+        Me.rcTabelle.Size = New System.Drawing.Size(1015, 158)
+        Me.rcTabelle.StatusBar = Me.rsbGemarkung
+        '
+        'badcGemarkungDx
+        '
+        Me.badcGemarkungDx.PaintStyleName = "Skin"
+        Me.badcGemarkungDx.PropertiesBar.AllowLinkLighting = False
+        '
+        'svgImageSmall
+        '
+        Me.svgImageSmall.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'bbiNeu
+        '
+        Me.bbiNeu.Caption = "Neu$"
+        Me.bbiNeu.Id = 1
+        Me.bbiNeu.ImageOptions.ImageKey = "new"
+        Me.bbiNeu.ImageOptions.LargeImageKey = "new"
+        Me.bbiNeu.Name = "bbiNeu"
+        Me.bbiNeu.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiBearbeiten
+        '
+        Me.bbiBearbeiten.Caption = "Bearbeiten$"
+        Me.bbiBearbeiten.Id = 2
+        Me.bbiBearbeiten.ImageOptions.ImageKey = "edit"
+        Me.bbiBearbeiten.ImageOptions.LargeImageKey = "edit"
+        Me.bbiBearbeiten.Name = "bbiBearbeiten"
+        Me.bbiBearbeiten.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiSpeichern
+        '
+        Me.bbiSpeichern.Caption = "Speichern$"
+        Me.bbiSpeichern.CausesValidation = True
+        Me.bbiSpeichern.Id = 3
+        Me.bbiSpeichern.ImageOptions.ImageKey = "save"
+        Me.bbiSpeichern.ImageOptions.LargeImageKey = "save"
+        Me.bbiSpeichern.Name = "bbiSpeichern"
+        Me.bbiSpeichern.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiAbbrechen
+        '
+        Me.bbiAbbrechen.Caption = "Abbrechen$"
+        Me.bbiAbbrechen.Id = 4
+        Me.bbiAbbrechen.ImageOptions.ImageKey = "undo"
+        Me.bbiAbbrechen.ImageOptions.LargeImageKey = "undo"
+        Me.bbiAbbrechen.Name = "bbiAbbrechen"
+        Me.bbiAbbrechen.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiLoschen
+        '
+        Me.bbiLoschen.Caption = "Löschen$"
+        Me.bbiLoschen.Id = 5
+        Me.bbiLoschen.ImageOptions.ImageKey = "actions_trash"
+        Me.bbiLoschen.ImageOptions.LargeImageKey = "actions_trash"
+        Me.bbiLoschen.Name = "bbiLoschen"
+        Me.bbiLoschen.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiAuswahl
+        '
+        Me.bbiAuswahl.Caption = "Auswahl$"
+        Me.bbiAuswahl.Id = 6
+        Me.bbiAuswahl.ImageOptions.ImageKey = "next"
+        Me.bbiAuswahl.ImageOptions.LargeImageKey = "next"
+        Me.bbiAuswahl.Name = "bbiAuswahl"
+        '
+        'bbiClose
+        '
+        Me.bbiClose.Caption = "Schließen$"
+        Me.bbiClose.Id = 7
+        Me.bbiClose.ImageOptions.ImageKey = "close"
+        Me.bbiClose.ImageOptions.LargeImageKey = "close"
+        Me.bbiClose.Name = "bbiClose"
+        Me.bbiClose.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiPrintPreview
+        '
+        Me.bbiPrintPreview.Caption = "Druck Preview$"
+        Me.bbiPrintPreview.Id = 8
+        Me.bbiPrintPreview.ImageOptions.ImageKey = "showprintpreview"
+        Me.bbiPrintPreview.ImageOptions.LargeImageKey = "showprintpreview"
+        Me.bbiPrintPreview.Name = "bbiPrintPreview"
+        '
+        'bbiExport
+        '
+        Me.bbiExport.ActAsDropDown = True
+        Me.bbiExport.ButtonStyle = DevExpress.XtraBars.BarButtonStyle.DropDown
+        Me.bbiExport.Caption = "Export$"
+        Me.bbiExport.DropDownControl = Me.pmExport
+        Me.bbiExport.Id = 9
+        Me.bbiExport.ImageOptions.ImageKey = "exportas"
+        Me.bbiExport.Name = "bbiExport"
+        '
+        'pmExport
+        '
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToPdf)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToXLSX)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToHTML)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToText)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToXLS)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToMHT)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToRTF)
+        Me.pmExport.MenuDrawMode = DevExpress.XtraBars.MenuDrawMode.LargeImagesText
+        Me.pmExport.Name = "pmExport"
+        Me.pmExport.Ribbon = Me.rcTabelle
+        '
+        'bbiExportToPdf
+        '
+        Me.bbiExportToPdf.Caption = "Export to PDF"
+        Me.bbiExportToPdf.Id = 10
+        Me.bbiExportToPdf.ImageOptions.ImageKey = "ExportToPDF"
+        Me.bbiExportToPdf.Name = "bbiExportToPdf"
+        '
+        'bbiExportToXLSX
+        '
+        Me.bbiExportToXLSX.Caption = "Export to XLSX "
+        Me.bbiExportToXLSX.Id = 11
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
+        '
+        'bbiExportToHTML
+        '
+        Me.bbiExportToHTML.Caption = "Export to HTML"
+        Me.bbiExportToHTML.Id = 12
+        Me.bbiExportToHTML.ImageOptions.ImageKey = "ExportToHTML"
+        Me.bbiExportToHTML.Name = "bbiExportToHTML"
+        '
+        'bbiExportToText
+        '
+        Me.bbiExportToText.Caption = "Export to Text"
+        Me.bbiExportToText.Id = 13
+        Me.bbiExportToText.ImageOptions.ImageKey = "ExportToTXT"
+        Me.bbiExportToText.Name = "bbiExportToText"
+        '
+        'bbiExportToXLS
+        '
+        Me.bbiExportToXLS.Caption = "Export to XLS"
+        Me.bbiExportToXLS.Id = 16
+        Me.bbiExportToXLS.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLS.Name = "bbiExportToXLS"
+        '
+        'bbiExportToMHT
+        '
+        Me.bbiExportToMHT.Caption = "Export to MHT"
+        Me.bbiExportToMHT.Id = 14
+        Me.bbiExportToMHT.ImageOptions.ImageKey = "ExportToMHT"
+        Me.bbiExportToMHT.Name = "bbiExportToMHT"
+        '
+        'bbiExportToRTF
+        '
+        Me.bbiExportToRTF.Caption = "Export to RTF"
+        Me.bbiExportToRTF.Id = 15
+        Me.bbiExportToRTF.ImageOptions.ImageKey = "ExportToRTF"
+        Me.bbiExportToRTF.Name = "bbiExportToRTF"
+        '
+        'bbiQGIS
+        '
+        Me.bbiQGIS.Caption = "QGIS anzeigen$"
+        Me.bbiQGIS.Id = 17
+        Me.bbiQGIS.ImageOptions.ImageKey = "geopointmaps"
+        Me.bbiQGIS.ImageOptions.LargeImageKey = "geopointmaps"
+        Me.bbiQGIS.Name = "bbiQGIS"
+        '
+        'bbiQGISFlaeche
+        '
+        Me.bbiQGISFlaeche.Caption = "QGIS-Fläche zuordnen$"
+        Me.bbiQGISFlaeche.Id = 18
+        Me.bbiQGISFlaeche.ImageOptions.ImageKey = "charttype_polararea"
+        Me.bbiQGISFlaeche.ImageOptions.LargeImageKey = "charttype_polararea"
+        Me.bbiQGISFlaeche.Name = "bbiQGISFlaeche"
+        '
+        'bbiVermessungsamt
+        '
+        Me.bbiVermessungsamt.Caption = "Fläche vom Vermessungsamt$"
+        Me.bbiVermessungsamt.Id = 19
+        Me.bbiVermessungsamt.ImageOptions.ImageKey = "loadimage"
+        Me.bbiVermessungsamt.ImageOptions.LargeImageKey = "loadimage"
+        Me.bbiVermessungsamt.Name = "bbiVermessungsamt"
+        '
+        'bbiKMLFlaeche
+        '
+        Me.bbiKMLFlaeche.Caption = "KML-Fläche zuordnen$"
+        Me.bbiKMLFlaeche.Id = 20
+        Me.bbiKMLFlaeche.ImageOptions.ImageKey = "charttype_radararea"
+        Me.bbiKMLFlaeche.ImageOptions.LargeImageKey = "charttype_radararea"
+        Me.bbiKMLFlaeche.Name = "bbiKMLFlaeche"
+        '
+        'bbiFlaecheDel
+        '
+        Me.bbiFlaecheDel.Caption = "Flächenzuordnung löschen$"
+        Me.bbiFlaecheDel.Id = 21
+        Me.bbiFlaecheDel.ImageOptions.ImageKey = "snapdeletelist"
+        Me.bbiFlaecheDel.ImageOptions.LargeImageKey = "snapdeletelist"
+        Me.bbiFlaecheDel.Name = "bbiFlaecheDel"
+        '
+        'bbiAlleZeigen
+        '
+        Me.bbiAlleZeigen.Caption = "Alle Zeigen$"
+        Me.bbiAlleZeigen.Id = 29
+        Me.bbiAlleZeigen.ImageOptions.ImageKey = "charttype_point"
+        Me.bbiAlleZeigen.ImageOptions.LargeImageKey = "charttype_point"
+        Me.bbiAlleZeigen.Name = "bbiAlleZeigen"
+        '
+        'bbiExportMap
+        '
+        Me.bbiExportMap.Caption = "Karte als Grafik speichern$"
+        Me.bbiExportMap.Id = 30
+        Me.bbiExportMap.ImageOptions.ImageKey = "loadimage"
+        Me.bbiExportMap.ImageOptions.LargeImageKey = "loadimage"
+        Me.bbiExportMap.Name = "bbiExportMap"
+        '
+        'bbiAddPOI
+        '
+        Me.bbiAddPOI.Caption = "POI setzen (linke Maust.)$"
+        Me.bbiAddPOI.Id = 31
+        Me.bbiAddPOI.ImageOptions.ImageKey = "mapit"
+        Me.bbiAddPOI.ImageOptions.LargeImageKey = "mapit"
+        Me.bbiAddPOI.Name = "bbiAddPOI"
+        '
+        'bbiAddText
+        '
+        Me.bbiAddText.Caption = "Textfeld setzen$"
+        Me.bbiAddText.Id = 32
+        Me.bbiAddText.ImageOptions.ImageKey = "textannotation"
+        Me.bbiAddText.ImageOptions.LargeImageKey = "textannotation"
+        Me.bbiAddText.Name = "bbiAddText"
+        '
+        'bbiAddPolygon
+        '
+        Me.bbiAddPolygon.Caption = "Polyg. setzen$"
+        Me.bbiAddPolygon.Id = 34
+        Me.bbiAddPolygon.ImageOptions.ImageKey = "charttype_polarline"
+        Me.bbiAddPolygon.ImageOptions.LargeImageKey = "charttype_polarline"
+        Me.bbiAddPolygon.Name = "bbiAddPolygon"
+        '
+        'bbiAddLine
+        '
+        Me.bbiAddLine.Caption = "Linie setzen$"
+        Me.bbiAddLine.Id = 36
+        Me.bbiAddLine.ImageOptions.ImageKey = "chartdatalabels_linecenter"
+        Me.bbiAddLine.ImageOptions.LargeImageKey = "chartdatalabels_linecenter"
+        Me.bbiAddLine.Name = "bbiAddLine"
+        '
+        'bbiServer
+        '
+        Me.bbiServer.Caption = "Nur Server$"
+        Me.bbiServer.Id = 30
+        Me.bbiServer.Name = "bbiServer"
+        '
+        'bbiServerCache
+        '
+        Me.bbiServerCache.Caption = "Server&&Cache$"
+        Me.bbiServerCache.Id = 31
+        Me.bbiServerCache.Name = "bbiServerCache"
+        '
+        'bbiCache
+        '
+        Me.bbiCache.Caption = "Cache$"
+        Me.bbiCache.Id = 32
+        Me.bbiCache.Name = "bbiCache"
+        '
+        'tgsShowMap
+        '
+        Me.tgsShowMap.Caption = "Karte ein-/ausblenden$"
+        Me.tgsShowMap.Id = 28
+        Me.tgsShowMap.Name = "tgsShowMap"
+        '
+        'bbiInfo
+        '
+        Me.bbiInfo.Caption = "Info$"
+        Me.bbiInfo.Id = 30
+        Me.bbiInfo.ImageOptions.ImageKey = "functionsinformation"
+        Me.bbiInfo.ImageOptions.LargeImageKey = "functionsinformation"
+        Me.bbiInfo.Name = "bbiInfo"
+        '
+        'bbiGeoShapeImport
+        '
+        Me.bbiGeoShapeImport.Caption = "Import Shape$"
+        Me.bbiGeoShapeImport.Id = 31
+        Me.bbiGeoShapeImport.ImageOptions.ImageKey = "importmap"
+        Me.bbiGeoShapeImport.ImageOptions.LargeImageKey = "importmap"
+        Me.bbiGeoShapeImport.Name = "bbiGeoShapeImport"
+        '
+        'svgImageLarge
+        '
+        Me.svgImageLarge.ImageSize = New System.Drawing.Size(32, 32)
+        Me.svgImageLarge.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'rpMainMenu
+        '
+        Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgAktionen, Me.rpgView, Me.rpgSpecialAktionen, Me.rpgKartenfunktionen, Me.rpgInfo, Me.rpgClose})
+        Me.rpMainMenu.Name = "rpMainMenu"
+        Me.rpMainMenu.Text = "Hauptmenu$"
+        '
+        'rpgAktionen
+        '
+        Me.rpgAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiNeu)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiBearbeiten)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichern)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiAbbrechen)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiLoschen)
+        Me.rpgAktionen.Name = "rpgAktionen"
+        Me.rpgAktionen.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+        Me.rpgAktionen.Text = "Aktionen$"
+        '
+        'rpgSpecialAktionen
+        '
+        Me.rpgSpecialAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiAuswahl)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiQGIS)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiQGISFlaeche)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiVermessungsamt)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiKMLFlaeche)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiGeoShapeImport)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiFlaecheDel)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.tgsShowMap)
+        Me.rpgSpecialAktionen.Name = "rpgSpecialAktionen"
+        Me.rpgSpecialAktionen.Text = "Special Aktionen$"
+        '
+        'rpgKartenfunktionen
+        '
+        Me.rpgKartenfunktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiAlleZeigen)
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiExportMap)
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiAddPOI, True)
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiAddText)
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiAddLine)
+        Me.rpgKartenfunktionen.ItemLinks.Add(Me.bbiAddPolygon)
+        Me.rpgKartenfunktionen.Name = "rpgKartenfunktionen"
+        Me.rpgKartenfunktionen.Text = "Kartenfunktionen$"
+        '
+        'rpgInfo
+        '
+        Me.rpgInfo.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgInfo.ItemLinks.Add(Me.bbiInfo)
+        Me.rpgInfo.Name = "rpgInfo"
+        Me.rpgInfo.Text = "Info$"
+        '
+        'rpgClose
+        '
+        Me.rpgClose.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+        Me.rpgClose.Name = "rpgClose"
+        Me.rpgClose.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+        Me.rpgClose.Text = "Beenden$"
+        '
+        'rpExport
+        '
+        Me.rpExport.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgExport})
+        Me.rpExport.Name = "rpExport"
+        Me.rpExport.Text = "Druck und Export$"
+        '
+        'rpgExport
+        '
+        Me.rpgExport.AllowTextClipping = False
+        Me.rpgExport.ItemLinks.Add(Me.bbiPrintPreview)
+        Me.rpgExport.ItemLinks.Add(Me.bbiExport)
+        Me.rpgExport.Name = "rpgExport"
+        Me.rpgExport.Text = "Druck und Export$"
+        '
+        'rsbGemarkung
+        '
+        Me.rsbGemarkung.Location = New System.Drawing.Point(0, 726)
+        Me.rsbGemarkung.Name = "rsbGemarkung"
+        Me.rsbGemarkung.Ribbon = Me.rcTabelle
+        Me.rsbGemarkung.Size = New System.Drawing.Size(1015, 24)
+        '
+        'gcGemarkungs
+        '
+        Me.gcGemarkungs.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcGemarkungs.Controls.Add(Me.ucnFlur)
+        Me.gcGemarkungs.Controls.Add(Me.gcWalbesitzer)
+        Me.gcGemarkungs.Controls.Add(Me.uctGemarkung)
+        Me.gcGemarkungs.Controls.Add(Me.uctGemeinde)
+        Me.gcGemarkungs.Controls.Add(Me.uctGemarkungKnzhl)
+        Me.gcGemarkungs.Controls.Add(Me.uctGemeindeSchls)
+        Me.gcGemarkungs.Controls.Add(Me.ucnNenner)
+        Me.gcGemarkungs.Controls.Add(Me.ucnZaehler)
+        Me.gcGemarkungs.Controls.Add(Me.uchLandkreis)
+        Me.gcGemarkungs.Controls.Add(Me.uchBundesland)
+        Me.gcGemarkungs.Controls.Add(Me.uchNationen)
+        Me.gcGemarkungs.Controls.Add(Me.uctFlurstuck)
+        Me.gcGemarkungs.Controls.Add(Me.uchACLOrg)
+        Me.gcGemarkungs.Controls.Add(Me.ucnHektar)
+        Me.gcGemarkungs.Controls.Add(Me.uccUnzulassig)
+        Me.gcGemarkungs.Controls.Add(Me.ucnLDNR)
+        Me.gcGemarkungs.Controls.Add(Me.ucnID)
+        Me.gcGemarkungs.Controls.Add(Me.uctOrtsname)
+        Me.gcGemarkungs.Controls.Add(Me.uccStandart)
+        Me.gcGemarkungs.Location = New System.Drawing.Point(5, 228)
+        Me.gcGemarkungs.Name = "gcGemarkungs"
+        Me.gcGemarkungs.ShowCaption = False
+        Me.gcGemarkungs.Size = New System.Drawing.Size(697, 336)
+        Me.gcGemarkungs.TabIndex = 49
+        Me.gcGemarkungs.Text = "GroupControl1"
+        '
+        'ucnFlur
+        '
+        Me.ucnFlur.Location = New System.Drawing.Point(10, 150)
+        Me.ucnFlur.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnFlur.Name = "ucnFlur"
+        Me.ucnFlur.Size = New System.Drawing.Size(340, 20)
+        Me.ucnFlur.TabIndex = 9
+        Me.ucnFlur.ValueCaption = "Flur$"
+        Me.ucnFlur.ValueSize = 8
+        '
+        'gcWalbesitzer
+        '
+        Me.gcWalbesitzer.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcWalbesitzer.Controls.Add(Me.gcAdrWB)
+        Me.gcWalbesitzer.Location = New System.Drawing.Point(355, 5)
+        Me.gcWalbesitzer.Name = "gcWalbesitzer"
+        Me.gcWalbesitzer.Size = New System.Drawing.Size(335, 324)
+        Me.gcWalbesitzer.TabIndex = 18
+        Me.gcWalbesitzer.Text = "Waldbesitzer$"
+        '
+        'gcAdrWB
+        '
+        Me.gcAdrWB.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gcAdrWB.Location = New System.Drawing.Point(2, 23)
+        Me.gcAdrWB.MainView = Me.gvAdrWB
+        Me.gcAdrWB.MenuManager = Me.rcTabelle
+        Me.gcAdrWB.Name = "gcAdrWB"
+        Me.gcAdrWB.Size = New System.Drawing.Size(331, 299)
+        Me.gcAdrWB.TabIndex = 0
+        Me.gcAdrWB.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvAdrWB})
+        '
+        'gvAdrWB
+        '
+        Me.gvAdrWB.GridControl = Me.gcAdrWB
+        Me.gvAdrWB.Name = "gvAdrWB"
+        Me.gvAdrWB.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.[True]
+        Me.gvAdrWB.OptionsBehavior.Editable = False
+        Me.gvAdrWB.OptionsCustomization.AllowColumnMoving = False
+        Me.gvAdrWB.OptionsCustomization.AllowFilter = False
+        Me.gvAdrWB.OptionsCustomization.AllowGroup = False
+        Me.gvAdrWB.OptionsCustomization.AllowQuickHideColumns = False
+        Me.gvAdrWB.OptionsMenu.EnableColumnMenu = False
+        Me.gvAdrWB.OptionsMenu.EnableFooterMenu = False
+        Me.gvAdrWB.OptionsMenu.EnableGroupPanelMenu = False
+        Me.gvAdrWB.OptionsNavigation.AutoFocusNewRow = True
+        Me.gvAdrWB.OptionsNavigation.EnterMoveNextColumn = True
+        Me.gvAdrWB.OptionsView.NewItemRowPosition = DevExpress.XtraGrid.Views.Grid.NewItemRowPosition.Bottom
+        Me.gvAdrWB.OptionsView.ShowGroupPanel = False
+        '
+        'uctGemarkung
+        '
+        Me.uctGemarkung.Location = New System.Drawing.Point(180, 130)
+        Me.uctGemarkung.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGemarkung.Name = "uctGemarkung"
+        Me.uctGemarkung.Size = New System.Drawing.Size(165, 20)
+        Me.uctGemarkung.TabIndex = 8
+        Me.uctGemarkung.ValueCaption = "Gemarkung$"
+        Me.uctGemarkung.ValueCaptionVisible = False
+        Me.uctGemarkung.ValueLongVisible = False
+        Me.uctGemarkung.ValueMaxLenght = 50
+        Me.uctGemarkung.ValueRequired = True
+        Me.uctGemarkung.ValueSizeLong = True
+        Me.uctGemarkung.ValueWidth = 165
+        '
+        'uctGemeinde
+        '
+        Me.uctGemeinde.Location = New System.Drawing.Point(180, 110)
+        Me.uctGemeinde.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGemeinde.Name = "uctGemeinde"
+        Me.uctGemeinde.Size = New System.Drawing.Size(165, 20)
+        Me.uctGemeinde.TabIndex = 6
+        Me.uctGemeinde.ValueCaption = "Gemeinde$"
+        Me.uctGemeinde.ValueCaptionVisible = False
+        Me.uctGemeinde.ValueLongVisible = False
+        Me.uctGemeinde.ValueMaxLenght = 50
+        Me.uctGemeinde.ValueSizeLong = True
+        Me.uctGemeinde.ValueWidth = 165
+        '
+        'uctGemarkungKnzhl
+        '
+        Me.uctGemarkungKnzhl.Location = New System.Drawing.Point(10, 130)
+        Me.uctGemarkungKnzhl.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGemarkungKnzhl.Name = "uctGemarkungKnzhl"
+        Me.uctGemarkungKnzhl.Size = New System.Drawing.Size(340, 20)
+        Me.uctGemarkungKnzhl.TabIndex = 7
+        Me.uctGemarkungKnzhl.ValueCaption = "Gemarkung$"
+        Me.uctGemarkungKnzhl.ValueMaxLenght = 4
+        Me.uctGemarkungKnzhl.ValueRequired = True
+        '
+        'uctGemeindeSchls
+        '
+        Me.uctGemeindeSchls.Location = New System.Drawing.Point(10, 110)
+        Me.uctGemeindeSchls.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGemeindeSchls.Name = "uctGemeindeSchls"
+        Me.uctGemeindeSchls.Size = New System.Drawing.Size(340, 20)
+        Me.uctGemeindeSchls.TabIndex = 5
+        Me.uctGemeindeSchls.ValueCaption = "Gemeinde$"
+        Me.uctGemeindeSchls.ValueMaxLenght = 6
+        '
+        'ucnNenner
+        '
+        Me.ucnNenner.Location = New System.Drawing.Point(10, 190)
+        Me.ucnNenner.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnNenner.Name = "ucnNenner"
+        Me.ucnNenner.Size = New System.Drawing.Size(340, 20)
+        Me.ucnNenner.TabIndex = 11
+        Me.ucnNenner.ValueCaption = "Nenner$"
+        Me.ucnNenner.ValueSize = 8
+        '
+        'ucnZaehler
+        '
+        Me.ucnZaehler.Location = New System.Drawing.Point(10, 170)
+        Me.ucnZaehler.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnZaehler.Name = "ucnZaehler"
+        Me.ucnZaehler.Size = New System.Drawing.Size(340, 20)
+        Me.ucnZaehler.TabIndex = 10
+        Me.ucnZaehler.ValueCaption = "Zähler$"
+        Me.ucnZaehler.ValueSize = 8
+        '
+        'uchLandkreis
+        '
+        Me.uchLandkreis.Location = New System.Drawing.Point(10, 90)
+        Me.uchLandkreis.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLandkreis.Name = "uchLandkreis"
+        Me.uchLandkreis.Size = New System.Drawing.Size(340, 20)
+        Me.uchLandkreis.TabIndex = 4
+        Me.uchLandkreis.ValueCaption = "Landkreis$"
+        Me.uchLandkreis.valueDataTableSQL = Nothing
+        Me.uchLandkreis.ValueModel = Nothing
+        '
+        'uchBundesland
+        '
+        Me.uchBundesland.Location = New System.Drawing.Point(10, 70)
+        Me.uchBundesland.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchBundesland.Name = "uchBundesland"
+        Me.uchBundesland.Size = New System.Drawing.Size(340, 20)
+        Me.uchBundesland.TabIndex = 3
+        Me.uchBundesland.ValueCaption = "Bundesland$"
+        Me.uchBundesland.valueDataTableSQL = Nothing
+        Me.uchBundesland.ValueModel = Nothing
+        '
+        'uchNationen
+        '
+        Me.uchNationen.Location = New System.Drawing.Point(10, 50)
+        Me.uchNationen.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchNationen.Name = "uchNationen"
+        Me.uchNationen.Size = New System.Drawing.Size(340, 20)
+        Me.uchNationen.TabIndex = 2
+        Me.uchNationen.ValueCaption = "Nation$"
+        Me.uchNationen.valueDataTableSQL = Nothing
+        Me.uchNationen.ValueModel = Nothing
+        '
+        'uctFlurstuck
+        '
+        Me.uctFlurstuck.Location = New System.Drawing.Point(10, 210)
+        Me.uctFlurstuck.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctFlurstuck.Name = "uctFlurstuck"
+        Me.uctFlurstuck.Size = New System.Drawing.Size(340, 20)
+        Me.uctFlurstuck.TabIndex = 12
+        Me.uctFlurstuck.ValueCaption = "Flurstuck$"
+        Me.uctFlurstuck.ValueMaxLenght = 50
+        Me.uctFlurstuck.ValueSizeLong = True
+        '
+        'uchACLOrg
+        '
+        Me.uchACLOrg.Location = New System.Drawing.Point(10, 30)
+        Me.uchACLOrg.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchACLOrg.Name = "uchACLOrg"
+        Me.uchACLOrg.Size = New System.Drawing.Size(340, 20)
+        Me.uchACLOrg.TabIndex = 1
+        Me.uchACLOrg.ValueCaption = "Org. Einheit$"
+        Me.uchACLOrg.valueDataTableSQL = Nothing
+        Me.uchACLOrg.ValueModel = Nothing
+        Me.uchACLOrg.ValueRequired = True
+        '
+        'ucnHektar
+        '
+        Me.ucnHektar.Location = New System.Drawing.Point(10, 250)
+        Me.ucnHektar.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnHektar.Name = "ucnHektar"
+        Me.ucnHektar.Size = New System.Drawing.Size(340, 20)
+        Me.ucnHektar.TabIndex = 14
+        Me.ucnHektar.ValueCaption = "Hektar$"
+        Me.ucnHektar.ValueDecimal = 4
+        Me.ucnHektar.ValueSize = 9
+        '
+        'uccUnzulassig
+        '
+        Me.uccUnzulassig.Location = New System.Drawing.Point(10, 310)
+        Me.uccUnzulassig.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccUnzulassig.Name = "uccUnzulassig"
+        Me.uccUnzulassig.Size = New System.Drawing.Size(340, 20)
+        Me.uccUnzulassig.TabIndex = 17
+        Me.uccUnzulassig.ValueCaption = "Unzülassig$"
+        Me.uccUnzulassig.ValueEnabled = False
+        '
+        'ucnLDNR
+        '
+        Me.ucnLDNR.Location = New System.Drawing.Point(10, 270)
+        Me.ucnLDNR.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnLDNR.Name = "ucnLDNR"
+        Me.ucnLDNR.Size = New System.Drawing.Size(340, 20)
+        Me.ucnLDNR.TabIndex = 15
+        Me.ucnLDNR.ValueCaption = "LDNR$"
+        Me.ucnLDNR.ValueSize = 4
+        '
+        'ucnID
+        '
+        Me.ucnID.Location = New System.Drawing.Point(10, 10)
+        Me.ucnID.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnID.Name = "ucnID"
+        Me.ucnID.Size = New System.Drawing.Size(340, 20)
+        Me.ucnID.TabIndex = 0
+        Me.ucnID.ValueCaption = "ID$"
+        Me.ucnID.ValueRequired = True
+        Me.ucnID.ValueSize = 9
+        '
+        'uctOrtsname
+        '
+        Me.uctOrtsname.Location = New System.Drawing.Point(10, 230)
+        Me.uctOrtsname.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctOrtsname.Name = "uctOrtsname"
+        Me.uctOrtsname.Size = New System.Drawing.Size(340, 20)
+        Me.uctOrtsname.TabIndex = 13
+        Me.uctOrtsname.ValueCaption = "Ortsname$"
+        Me.uctOrtsname.ValueMaxLenght = 50
+        Me.uctOrtsname.ValueSizeLong = True
+        '
+        'uccStandart
+        '
+        Me.uccStandart.Location = New System.Drawing.Point(10, 290)
+        Me.uccStandart.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccStandart.Name = "uccStandart"
+        Me.uccStandart.Size = New System.Drawing.Size(340, 20)
+        Me.uccStandart.TabIndex = 16
+        Me.uccStandart.ValueCaption = "Standart$"
+        Me.uccStandart.ValueEnabled = False
+        '
+        'scc
+        '
+        Me.scc.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.scc.Location = New System.Drawing.Point(0, 158)
+        Me.scc.Name = "scc"
+        '
+        'scc.Panel1
+        '
+        Me.scc.Panel1.Controls.Add(Me.gcGemarkung)
+        Me.scc.Panel1.Controls.Add(Me.gcGemarkungs)
+        Me.scc.Panel1.MinSize = 700
+        Me.scc.Panel1.Text = "pnlGrid"
+        '
+        'scc.Panel2
+        '
+        Me.scc.Panel2.Controls.Add(Me.ucMap)
+        Me.scc.Panel2.Text = "pnlMap"
+        Me.scc.Size = New System.Drawing.Size(1015, 568)
+        Me.scc.SplitterPosition = 711
+        Me.scc.TabIndex = 50
+        Me.scc.Text = "SplitContainerControl1"
+        '
+        'ucMap
+        '
+        Me.ucMap.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ucMap.Location = New System.Drawing.Point(0, 0)
+        Me.ucMap.Name = "ucMap"
+        Me.ucMap.Size = New System.Drawing.Size(294, 568)
+        Me.ucMap.TabIndex = 2
+        '
+        'ofd
+        '
+        Me.ofd.FileName = "OpenFileDialog1"
+        '
+        'rpgView
+        '
+        Me.rpgView.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgView.ItemLinks.Add(Me.bbiModelle)
+        Me.rpgView.ItemLinks.Add(Me.bsiModel_Spalten)
+        Me.rpgView.Name = "rpgView"
+        Me.rpgView.Text = "Verzeichnismodelle$"
+        '
+        'bbiModelle
+        '
+        Me.bbiModelle.Caption = "Modelle speichern$"
+        Me.bbiModelle.Id = 32
+        Me.bbiModelle.ImageOptions.ImageKey = "saveas"
+        Me.bbiModelle.ImageOptions.LargeImageKey = "saveas"
+        Me.bbiModelle.Name = "bbiModelle"
+        '
+        'bsiModel_Spalten
+        '
+        Me.bsiModel_Spalten.Caption = "Modelle$"
+        Me.bsiModel_Spalten.Id = 34
+        Me.bsiModel_Spalten.ImageOptions.ImageKey = "allowuserstoeditranges"
+        Me.bsiModel_Spalten.ImageOptions.LargeImageKey = "allowuserstoeditranges"
+        Me.bsiModel_Spalten.Name = "bsiModel_Spalten"
+        '
+        'F_A_T_GEMARKUNG
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1015, 750)
+        Me.Controls.Add(Me.scc)
+        Me.Controls.Add(Me.rsbGemarkung)
+        Me.Controls.Add(Me.rcTabelle)
+        Me.IconOptions.Icon = CType(resources.GetObject("F_A_T_GEMARKUNG.IconOptions.Icon"), System.Drawing.Icon)
+        Me.MinimizeBox = False
+        Me.MinimumSize = New System.Drawing.Size(1015, 750)
+        Me.Name = "F_A_T_GEMARKUNG"
+        Me.Ribbon = Me.rcTabelle
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.StatusBar = Me.rsbGemarkung
+        Me.Text = "Gemarkung$"
+        CType(Me.gvGemarkungWB, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcGemarkung, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gvGemarkung, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.rcTabelle, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.badcGemarkungDx, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcGemarkungs, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcGemarkungs.ResumeLayout(False)
+        CType(Me.gcWalbesitzer, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcWalbesitzer.ResumeLayout(False)
+        CType(Me.gcAdrWB, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gvAdrWB, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.scc.Panel1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scc.Panel1.ResumeLayout(False)
+        CType(Me.scc.Panel2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scc.Panel2.ResumeLayout(False)
+        CType(Me.scc, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.scc.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

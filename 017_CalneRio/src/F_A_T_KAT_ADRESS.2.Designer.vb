@@ -1,0 +1,51 @@
+Partial Class F_A_T_KAT_ADRESS
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcTabelle As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rsbKatAdress As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcKatAdressDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExporttoXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiexporttoMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcKatAdress As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccIstLieferant As ObraBex.ucCheckbox
+    Friend WithEvents gcHabVermarktung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchUpdRechMwst As ObraBex.ucHelp
+    Friend WithEvents uchUpdRechPreis As ObraBex.ucHelp
+    Friend WithEvents uchUpdRechKunde As ObraBex.ucHelp
+    Friend WithEvents ucnAdrNrBis As ObraBex.ucNumber
+    Friend WithEvents ucnAdrNrVon As ObraBex.ucNumber
+    Friend WithEvents uccIstWaldbesitzer As ObraBex.ucCheckbox
+    Friend WithEvents uctBezeichnungVertrag As ObraBex.ucText
+    Friend WithEvents gcVermarktung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchRepLieferTemplate As ObraBex.ucHelp
+    Friend WithEvents uccPreisFurAndereAdr As ObraBex.ucCheckbox
+    Friend WithEvents uchRepTemplate As ObraBex.ucHelp
+    Friend WithEvents uchHabArt As ObraBex.ucHelp
+    Friend WithEvents uctBezeichnungAngebot As ObraBex.ucText
+    Friend WithEvents uctBezeichnungRech As ObraBex.ucText
+    Friend WithEvents uccIstRechnung As ObraBex.ucCheckbox
+    Friend WithEvents uccIstAugangsRechnung As ObraBex.ucCheckbox
+    Friend WithEvents uctTyp As ObraBex.ucText
+    Friend WithEvents uchSteuerart As ObraBex.ucHelp
+    Friend WithEvents uccIstBearbeitbar As ObraBex.ucCheckbox
+End Class

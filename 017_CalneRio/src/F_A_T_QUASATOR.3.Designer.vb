@@ -1,0 +1,55 @@
+Partial Class F_A_T_QUASATOR
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uctLang As ObraBex.ucText
+    Friend WithEvents uchWaldbesitzer As ObraBex.ucHelp
+    Friend WithEvents bbiQGIS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiQGISFlaeche As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents bbiKMLFlaeche As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ofd As OpenFileDialog
+    Friend WithEvents bbiFlaecheDel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAlleZeigen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportMap As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddPOI As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddPolygon As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddLine As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents scc As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents rpgKartenfunktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiServer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiServerCache As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiCache As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiQuasatorPlanung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uctWO3LangName As ObraBex.ucText
+    Friend WithEvents uctWO2LangName As ObraBex.ucText
+    Friend WithEvents uctWO1LangName As ObraBex.ucText
+    Friend WithEvents ucMap As ZenroRa.ucGMap
+    Friend WithEvents rpgView As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiModel_Spalten As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents tgsShowMap As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents bbiGeoShapeImport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uccNichtholzboden As ObraBex.ucCheckbox
+    Friend WithEvents uccUnproduktiv As ObraBex.ucCheckbox
+    Friend WithEvents xtcMain As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpWO As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpFrei As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcFrei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccFreiBit5 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1 As ObraBex.ucCheckbox
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum5 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText5 As ObraBex.ucText
+    Friend WithEvents uctFreiText4 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum4 As ObraBex.ucDate
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+End Class

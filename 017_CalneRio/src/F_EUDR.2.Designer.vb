@@ -1,0 +1,54 @@
+Partial Class F_EUDR
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcEUDR As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rsbAdr As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Private WithEvents badcEUDRDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Public WithEvents xtcMain As JalviVia.MyTabControl
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents xtpKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents ucEudrKopf As ucEUDR
+    Friend WithEvents xtpADR As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpVertrag As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBM As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBRIRIVO_BM As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBRIRIVO_ALB As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBRIRIVO_TA As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBRIRIVO_LN As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBRIRIVO_AN As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpHAB As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents bciFreigaben As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bciGesperrt As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents ucDataAdr As ucGridGenerator
+    Friend WithEvents ucDataVertrag As ucGridGenerator
+    Friend WithEvents bbiListViewSpalten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents ucDataBM As ucGridGenerator
+    Friend WithEvents ucDataBririvoBM As ucGridGenerator
+    Friend WithEvents ucDataBririvoALB As ucGridGenerator
+    Friend WithEvents ucDataBririvoTA As ucGridGenerator
+    Friend WithEvents ucDataBririvoLI As ucGridGenerator
+End Class

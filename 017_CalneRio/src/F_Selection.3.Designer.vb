@@ -1,0 +1,4 @@
+Partial Class F_Selection
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+End Class

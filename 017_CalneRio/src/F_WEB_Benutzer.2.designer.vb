@@ -1,0 +1,52 @@
+Partial Class F_WEB_Benutzer
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcWebBenutzer As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcWebUserDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcWebBenutzer As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvWebBenutzer As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdLastActivity As ObraBex.ucDate
+    Friend WithEvents ucdLastLogin As ObraBex.ucDate
+    Friend WithEvents uchACL As ObraBex.ucHelp
+    Friend WithEvents uchWfpUser As ObraBex.ucHelp
+    Friend WithEvents uchAdr As ObraBex.ucHelp
+    Friend WithEvents uccLOCKED As ObraBex.ucCheckbox
+    Friend WithEvents uccAPPROVED As ObraBex.ucCheckbox
+    Friend WithEvents uctPassword As ObraBex.ucText
+    Friend WithEvents uctUSERNAME As ObraBex.ucText
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiTemplateEmailPasswordReset As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uctEmail As ObraBex.ucText
+    Friend WithEvents uccMailEmpfang As ObraBex.ucCheckbox
+    Friend WithEvents uccIsAdmin As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiCheck2 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiCheck1 As ObraBex.ucCheckbox
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents uccGruppenleiter As ObraBex.ucCheckbox
+    Friend WithEvents uccZeiterfassung As ObraBex.ucCheckbox
+End Class

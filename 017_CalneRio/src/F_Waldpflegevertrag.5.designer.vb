@@ -1,0 +1,50 @@
+Partial Class F_Waldpflegevertrag
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcWPV As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcWPVDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtpWpvKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpWpvPlanung As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcWpvPlan As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents xtpWpvNachweis As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcWpvKopf As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchWaldbesitzer As ObraBex.ucHelp
+    Friend WithEvents uchFWJ As ObraBex.ucHelp
+    Friend WithEvents gcPlanung As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvPlanung As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ucdDatumErledigt As ObraBex.ucDate
+    Friend WithEvents ucnMengeIst As ObraBex.ucNumber
+    Friend WithEvents ucnMengePlan As ObraBex.ucNumber
+    Friend WithEvents uchEinheit As ObraBex.ucHelp
+    Friend WithEvents uchHsGr As ObraBex.ucHelp
+    Friend WithEvents uchHaGr As ObraBex.ucHelp
+    Friend WithEvents uchNutzungsart As ObraBex.ucHelp
+    Friend WithEvents uctAusfuehrung As ObraBex.ucText
+    Friend WithEvents uctOrtname As ObraBex.ucText
+    Friend WithEvents uchMassnahme As ObraBex.ucHelp
+    Friend WithEvents uctBeschreibung As ObraBex.ucText
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcNachweis As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvNachweis As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents uctNummer As ObraBex.ucText
+End Class

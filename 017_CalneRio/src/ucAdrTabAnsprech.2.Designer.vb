@@ -1,0 +1,49 @@
+Partial Class ucAdrTabAnsprech
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents rcAdr As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAusdruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiR_ADR01 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiR_ADR02 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiEmail As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgInternet As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcAnsprech As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcFunktion As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uctFunktion As ObraBex.ucText
+    Friend WithEvents ucrBemerkung_Ansp As ObraBex.ucRTF
+    Friend WithEvents uctEmail_Ansp As ObraBex.ucText
+    Friend WithEvents uctMobil_Ansp As ObraBex.ucText
+    Friend WithEvents uctTelefax_Ansp As ObraBex.ucText
+    Friend WithEvents uctTelefon_Ansp As ObraBex.ucText
+    Friend WithEvents uctName_Ansp As ObraBex.ucText
+    Friend WithEvents uctVorName_Ansp As ObraBex.ucText
+    Friend WithEvents uchAdrAnspP As ObraBex.ucHelp
+    Friend WithEvents uccAnsprech_Standart As ObraBex.ucCheckbox
+    Friend WithEvents gcAnsprch As DevExpress.XtraGrid.GridControl
+End Class

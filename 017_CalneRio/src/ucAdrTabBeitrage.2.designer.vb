@@ -1,0 +1,53 @@
+Partial Class ucAdrTabBeitrage
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents rcAdr As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAusdruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiR_ADR01 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiR_ADR02 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcBeitrages As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcEur2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcEur3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnBeitragCalc As ObraBex.ucNumber
+    Public WithEvents ucnBeitragMin As ObraBex.ucNumber
+    Friend WithEvents lcAngefangene As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcWeitere As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcFlache As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcFlachenBeitrag As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcWaldflacheWB As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcFixBeitrag As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnWaldflacheWB As ObraBex.ucNumber
+    Friend WithEvents lcEur As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnBeitragSum As ObraBex.ucNumber
+    Friend WithEvents ucnFlachenBeitrag As ObraBex.ucNumber
+    Friend WithEvents uccAngefangene As ObraBex.ucCheckbox
+    Friend WithEvents ucnWeitere As ObraBex.ucNumber
+End Class

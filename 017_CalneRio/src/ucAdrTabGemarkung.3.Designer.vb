@@ -1,0 +1,5 @@
+Partial Public Class ucAdrTabGemarkung
+    Inherits DevExpress.XtraEditors.XtraUserControl
+    Implements IAdrTabControls
+
+End Class

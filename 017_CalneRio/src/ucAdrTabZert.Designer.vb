@@ -1,0 +1,1333 @@
+Partial Class ucAdrTabZert
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ucAdrTabZert))
+        Me.rcAdr = New DevExpress.XtraBars.Ribbon.RibbonControl()
+        Me.svgImageSmall = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.bbiBearbeiten = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiSpeichern = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiSpeichernClose = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAbbrechen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiClose = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiInfo = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiNeu = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiLoschen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAlert = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiPrintPreview = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExport = New DevExpress.XtraBars.BarButtonItem()
+        Me.pmExport = New DevExpress.XtraBars.PopupMenu(Me.components)
+        Me.bbiExportToHTML = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToPDF = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToXLS = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToText = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToXLSX = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToRTF = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiExportToMHT = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAusdruck = New DevExpress.XtraBars.BarButtonItem()
+        Me.pmReport = New DevExpress.XtraBars.PopupMenu(Me.components)
+        Me.bbiR_ADR01 = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiR_ADR02 = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiLogoAdd = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiLogoDel = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiDocNeu = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiDocOpen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiDocLoschen = New DevExpress.XtraBars.BarButtonItem()
+        Me.svgImageLarge = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.rpMainMenu = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgSpecialAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgDokument = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgInfo = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgClose = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpExport = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgExport = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.gcForm = New DevExpress.XtraEditors.GroupControl()
+        Me.xtcZert = New JalviVia.MyTabControl()
+        Me.xtpZert = New DevExpress.XtraTab.XtraTabPage()
+        Me.gcZert = New DevExpress.XtraGrid.GridControl()
+        Me.gvZert = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.gcZerti = New DevExpress.XtraEditors.GroupControl()
+        Me.uctLogolizenznummer = New ObraBex.ucText()
+        Me.uccZertUnzulassig = New ObraBex.ucCheckbox()
+        Me.ucnZertProzent = New ObraBex.ucNumber()
+        Me.uctZertDokument = New ObraBex.ucText()
+        Me.ucrZertBemerkung = New ObraBex.ucRTF()
+        Me.peZertLogo = New DevExpress.XtraEditors.PictureEdit()
+        Me.ucdZertDatumBis = New ObraBex.ucDate()
+        Me.ucdZertDatumVon = New ObraBex.ucDate()
+        Me.uctZertNr = New ObraBex.ucText()
+        Me.uchZertArt = New ObraBex.ucHelp()
+        Me.xtpZertFBG = New DevExpress.XtraTab.XtraTabPage()
+        Me.gcZertiFBG = New DevExpress.XtraEditors.GroupControl()
+        Me.uctLogolizenznummerFBG = New ObraBex.ucText()
+        Me.uccZertUnzulassigFBG = New ObraBex.ucCheckbox()
+        Me.ucnZertProzentFBG = New ObraBex.ucNumber()
+        Me.uctZertDokumentFBG = New ObraBex.ucText()
+        Me.ucrZertBemerkungFBG = New ObraBex.ucRTF()
+        Me.peZertLogoFBG = New DevExpress.XtraEditors.PictureEdit()
+        Me.ucdZertDatumBisFBG = New ObraBex.ucDate()
+        Me.ucdZertDatumVonFBG = New ObraBex.ucDate()
+        Me.uctZertNrFBG = New ObraBex.ucText()
+        Me.uchZertArtFBG = New ObraBex.ucHelp()
+        Me.gcZertFBG = New DevExpress.XtraGrid.GridControl()
+        Me.gvZertFBG = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.uchZertNationen = New ObraBex.ucHelp()
+        CType(Me.rcAdr, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pmReport, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcForm.SuspendLayout()
+        CType(Me.xtcZert, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.xtcZert.SuspendLayout()
+        Me.xtpZert.SuspendLayout()
+        CType(Me.gcZert, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gvZert, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcZerti, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcZerti.SuspendLayout()
+        CType(Me.peZertLogo.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.xtpZertFBG.SuspendLayout()
+        CType(Me.gcZertiFBG, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcZertiFBG.SuspendLayout()
+        CType(Me.peZertLogoFBG.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcZertFBG, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gvZertFBG, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'rcAdr
+        '
+        Me.rcAdr.ApplicationButtonImageOptions.Image = CType(resources.GetObject("rcAdr.ApplicationButtonImageOptions.Image"), System.Drawing.Image)
+        '
+        '
+        '
+        Me.rcAdr.ExpandCollapseItem.Id = 0
+        Me.rcAdr.Images = Me.svgImageSmall
+        Me.rcAdr.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcAdr.ExpandCollapseItem, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiSpeichernClose, Me.bbiAbbrechen, Me.bbiClose, Me.bbiInfo, Me.bbiNeu, Me.bbiLoschen, Me.bbiAlert, Me.bbiPrintPreview, Me.bbiExport, Me.bbiAusdruck, Me.bbiExportToHTML, Me.bbiExportToPDF, Me.bbiExportToXLS, Me.bbiExportToText, Me.bbiExportToXLSX, Me.bbiExportToRTF, Me.bbiExportToMHT, Me.bbiR_ADR01, Me.bbiR_ADR02, Me.bbiLogoAdd, Me.bbiLogoDel, Me.bbiDocNeu, Me.bbiDocOpen, Me.bbiDocLoschen})
+        Me.rcAdr.LargeImages = Me.svgImageLarge
+        Me.rcAdr.Location = New System.Drawing.Point(0, 0)
+        Me.rcAdr.MaxItemId = 41
+        Me.rcAdr.Name = "rcAdr"
+        Me.rcAdr.PageHeaderItemLinks.Add(Me.bbiInfo)
+        Me.rcAdr.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
+        Me.rcAdr.Size = New System.Drawing.Size(705, 150)
+        '
+        'svgImageSmall
+        '
+        Me.svgImageSmall.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'bbiBearbeiten
+        '
+        Me.bbiBearbeiten.Caption = "Bearbeiten$"
+        Me.bbiBearbeiten.Id = 2
+        Me.bbiBearbeiten.ImageOptions.ImageKey = "edit"
+        Me.bbiBearbeiten.ImageOptions.LargeImageKey = "edit"
+        Me.bbiBearbeiten.Name = "bbiBearbeiten"
+        '
+        'bbiSpeichern
+        '
+        Me.bbiSpeichern.Caption = "Speichern$"
+        Me.bbiSpeichern.CausesValidation = True
+        Me.bbiSpeichern.Id = 3
+        Me.bbiSpeichern.ImageOptions.ImageKey = "save"
+        Me.bbiSpeichern.ImageOptions.LargeImageKey = "save"
+        Me.bbiSpeichern.Name = "bbiSpeichern"
+        '
+        'bbiSpeichernClose
+        '
+        Me.bbiSpeichernClose.Caption = "Speichern && Schließen$"
+        Me.bbiSpeichernClose.CausesValidation = True
+        Me.bbiSpeichernClose.Id = 4
+        Me.bbiSpeichernClose.ImageOptions.ImageKey = "saveandclose"
+        Me.bbiSpeichernClose.ImageOptions.LargeImageKey = "saveandclose"
+        Me.bbiSpeichernClose.Name = "bbiSpeichernClose"
+        '
+        'bbiAbbrechen
+        '
+        Me.bbiAbbrechen.Caption = "Abbrechen$"
+        Me.bbiAbbrechen.Id = 5
+        Me.bbiAbbrechen.ImageOptions.ImageKey = "undo"
+        Me.bbiAbbrechen.ImageOptions.LargeImageKey = "undo"
+        Me.bbiAbbrechen.Name = "bbiAbbrechen"
+        '
+        'bbiClose
+        '
+        Me.bbiClose.Caption = "Schliessen$"
+        Me.bbiClose.Id = 6
+        Me.bbiClose.ImageOptions.ImageKey = "close"
+        Me.bbiClose.ImageOptions.LargeImageKey = "close"
+        Me.bbiClose.Name = "bbiClose"
+        '
+        'bbiInfo
+        '
+        Me.bbiInfo.Caption = "Info$"
+        Me.bbiInfo.Id = 7
+        Me.bbiInfo.ImageOptions.ImageKey = "functionsinformation"
+        Me.bbiInfo.ImageOptions.LargeImageKey = "functionsinformation"
+        Me.bbiInfo.Name = "bbiInfo"
+        '
+        'bbiNeu
+        '
+        Me.bbiNeu.Caption = "Neu$"
+        Me.bbiNeu.Id = 20
+        Me.bbiNeu.ImageOptions.ImageKey = "new"
+        Me.bbiNeu.ImageOptions.LargeImageKey = "new"
+        Me.bbiNeu.Name = "bbiNeu"
+        '
+        'bbiLoschen
+        '
+        Me.bbiLoschen.Caption = "Löschen$"
+        Me.bbiLoschen.Id = 21
+        Me.bbiLoschen.ImageOptions.ImageKey = "actions_trash"
+        Me.bbiLoschen.ImageOptions.LargeImageKey = "actions_trash"
+        Me.bbiLoschen.Name = "bbiLoschen"
+        '
+        'bbiAlert
+        '
+        Me.bbiAlert.Caption = "Alert$"
+        Me.bbiAlert.Id = 22
+        Me.bbiAlert.ImageOptions.ImageKey = "bo_notifications"
+        Me.bbiAlert.ImageOptions.LargeImageKey = "bo_notifications"
+        Me.bbiAlert.Name = "bbiAlert"
+        '
+        'bbiPrintPreview
+        '
+        Me.bbiPrintPreview.Caption = "Druck Preview$"
+        Me.bbiPrintPreview.Id = 23
+        Me.bbiPrintPreview.ImageOptions.ImageKey = "showprintpreview"
+        Me.bbiPrintPreview.ImageOptions.LargeImageKey = "showprintpreview"
+        Me.bbiPrintPreview.Name = "bbiPrintPreview"
+        '
+        'bbiExport
+        '
+        Me.bbiExport.ButtonStyle = DevExpress.XtraBars.BarButtonStyle.DropDown
+        Me.bbiExport.Caption = "Export$"
+        Me.bbiExport.DropDownControl = Me.pmExport
+        Me.bbiExport.Id = 24
+        Me.bbiExport.ImageOptions.ImageKey = "exportas"
+        Me.bbiExport.ImageOptions.LargeImageKey = "exportas"
+        Me.bbiExport.Name = "bbiExport"
+        '
+        'pmExport
+        '
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToHTML)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToPDF)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToXLS)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToText)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToXLSX)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToRTF)
+        Me.pmExport.ItemLinks.Add(Me.bbiExportToMHT)
+        Me.pmExport.MenuDrawMode = DevExpress.XtraBars.MenuDrawMode.LargeImagesText
+        Me.pmExport.Name = "pmExport"
+        Me.pmExport.Ribbon = Me.rcAdr
+        '
+        'bbiExportToHTML
+        '
+        Me.bbiExportToHTML.Caption = "Export To HTML"
+        Me.bbiExportToHTML.Id = 26
+        Me.bbiExportToHTML.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToHTML.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToHTML.Name = "bbiExportToHTML"
+        '
+        'bbiExportToPDF
+        '
+        Me.bbiExportToPDF.Caption = "Export To PDF"
+        Me.bbiExportToPDF.Id = 27
+        Me.bbiExportToPDF.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToPDF.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToPDF.Name = "bbiExportToPDF"
+        '
+        'bbiExportToXLS
+        '
+        Me.bbiExportToXLS.Caption = "Export To XLS"
+        Me.bbiExportToXLS.Id = 28
+        Me.bbiExportToXLS.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToXLS.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToXLS.Name = "bbiExportToXLS"
+        '
+        'bbiExportToText
+        '
+        Me.bbiExportToText.Caption = "Export To Text"
+        Me.bbiExportToText.Id = 29
+        Me.bbiExportToText.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToText.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToText.Name = "bbiExportToText"
+        '
+        'bbiExportToXLSX
+        '
+        Me.bbiExportToXLSX.Caption = "Export To XLSX"
+        Me.bbiExportToXLSX.Id = 30
+        Me.bbiExportToXLSX.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToXLSX.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
+        '
+        'bbiExportToRTF
+        '
+        Me.bbiExportToRTF.Caption = "Export To RTF"
+        Me.bbiExportToRTF.Id = 31
+        Me.bbiExportToRTF.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToRTF.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToRTF.Name = "bbiExportToRTF"
+        '
+        'bbiExportToMHT
+        '
+        Me.bbiExportToMHT.Caption = "Export To MHT"
+        Me.bbiExportToMHT.Id = 32
+        Me.bbiExportToMHT.ImageOptions.SvgImage = CType(resources.GetObject("bbiExportToMHT.ImageOptions.SvgImage"), DevExpress.Utils.Svg.SvgImage)
+        Me.bbiExportToMHT.Name = "bbiExportToMHT"
+        '
+        'bbiAusdruck
+        '
+        Me.bbiAusdruck.ButtonStyle = DevExpress.XtraBars.BarButtonStyle.DropDown
+        Me.bbiAusdruck.Caption = "Ausdruck$"
+        Me.bbiAusdruck.DropDownControl = Me.pmReport
+        Me.bbiAusdruck.Id = 25
+        Me.bbiAusdruck.ImageOptions.ImageKey = "defaultprinter"
+        Me.bbiAusdruck.ImageOptions.LargeImageKey = "defaultprinter"
+        Me.bbiAusdruck.Name = "bbiAusdruck"
+        '
+        'pmReport
+        '
+        Me.pmReport.ItemLinks.Add(Me.bbiR_ADR01)
+        Me.pmReport.ItemLinks.Add(Me.bbiR_ADR02)
+        Me.pmReport.MenuDrawMode = DevExpress.XtraBars.MenuDrawMode.LargeImagesText
+        Me.pmReport.Name = "pmReport"
+        Me.pmReport.Ribbon = Me.rcAdr
+        '
+        'bbiR_ADR01
+        '
+        Me.bbiR_ADR01.Caption = "ADR01-Adressejournal"
+        Me.bbiR_ADR01.Id = 33
+        Me.bbiR_ADR01.ImageOptions.ImageKey = "open2"
+        Me.bbiR_ADR01.ImageOptions.LargeImageKey = "open2"
+        Me.bbiR_ADR01.Name = "bbiR_ADR01"
+        '
+        'bbiR_ADR02
+        '
+        Me.bbiR_ADR02.Caption = "ADR02-Adresse"
+        Me.bbiR_ADR02.Id = 34
+        Me.bbiR_ADR02.ImageOptions.ImageKey = "open2"
+        Me.bbiR_ADR02.ImageOptions.LargeImageKey = "open2"
+        Me.bbiR_ADR02.Name = "bbiR_ADR02"
+        '
+        'bbiLogoAdd
+        '
+        Me.bbiLogoAdd.Caption = "Logo upload$"
+        Me.bbiLogoAdd.Id = 36
+        Me.bbiLogoAdd.ImageOptions.ImageKey = "loadimage"
+        Me.bbiLogoAdd.ImageOptions.LargeImageKey = "loadimage"
+        Me.bbiLogoAdd.Name = "bbiLogoAdd"
+        '
+        'bbiLogoDel
+        '
+        Me.bbiLogoDel.Caption = "Logo Löschen$"
+        Me.bbiLogoDel.Id = 37
+        Me.bbiLogoDel.ImageOptions.ImageKey = "snapdeletelist"
+        Me.bbiLogoDel.ImageOptions.LargeImageKey = "snapdeletelist"
+        Me.bbiLogoDel.Name = "bbiLogoDel"
+        '
+        'bbiDocNeu
+        '
+        Me.bbiDocNeu.Caption = "Einfügen$"
+        Me.bbiDocNeu.Id = 38
+        Me.bbiDocNeu.ImageOptions.ImageKey = "addfile"
+        Me.bbiDocNeu.ImageOptions.LargeImageKey = "addfile"
+        Me.bbiDocNeu.Name = "bbiDocNeu"
+        '
+        'bbiDocOpen
+        '
+        Me.bbiDocOpen.Caption = "Öffnen$"
+        Me.bbiDocOpen.Id = 39
+        Me.bbiDocOpen.ImageOptions.ImageKey = "open2"
+        Me.bbiDocOpen.ImageOptions.LargeImageKey = "open2"
+        Me.bbiDocOpen.Name = "bbiDocOpen"
+        '
+        'bbiDocLoschen
+        '
+        Me.bbiDocLoschen.Caption = "Löschen$"
+        Me.bbiDocLoschen.Id = 40
+        Me.bbiDocLoschen.ImageOptions.ImageKey = "snapdeletelist"
+        Me.bbiDocLoschen.ImageOptions.LargeImageKey = "snapdeletelist"
+        Me.bbiDocLoschen.Name = "bbiDocLoschen"
+        '
+        'svgImageLarge
+        '
+        Me.svgImageLarge.ImageSize = New System.Drawing.Size(32, 32)
+        Me.svgImageLarge.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'rpMainMenu
+        '
+        Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgAktionen, Me.rpgSpecialAktionen, Me.rpgDokument, Me.rpgInfo, Me.rpgClose})
+        Me.rpMainMenu.Name = "rpMainMenu"
+        Me.rpMainMenu.Text = "Hauptmenu$"
+        '
+        'rpgAktionen
+        '
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiNeu)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiBearbeiten)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichern)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichernClose)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiAbbrechen)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiLoschen)
+        Me.rpgAktionen.Name = "rpgAktionen"
+        Me.rpgAktionen.Text = "Aktionen$"
+        '
+        'rpgSpecialAktionen
+        '
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiLogoAdd)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiLogoDel)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiAlert)
+        Me.rpgSpecialAktionen.Name = "rpgSpecialAktionen"
+        Me.rpgSpecialAktionen.Text = "Spezial Aktionen$"
+        '
+        'rpgDokument
+        '
+        Me.rpgDokument.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgDokument.ItemLinks.Add(Me.bbiDocNeu)
+        Me.rpgDokument.ItemLinks.Add(Me.bbiDocOpen)
+        Me.rpgDokument.ItemLinks.Add(Me.bbiDocLoschen)
+        Me.rpgDokument.Name = "rpgDokument"
+        Me.rpgDokument.Text = "Dokument$"
+        '
+        'rpgInfo
+        '
+        Me.rpgInfo.ItemLinks.Add(Me.bbiInfo)
+        Me.rpgInfo.Name = "rpgInfo"
+        Me.rpgInfo.Text = "Info$"
+        Me.rpgInfo.Visible = False
+        '
+        'rpgClose
+        '
+        Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+        Me.rpgClose.Name = "rpgClose"
+        Me.rpgClose.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+        Me.rpgClose.Text = "Beenden$"
+        '
+        'rpExport
+        '
+        Me.rpExport.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgExport})
+        Me.rpExport.Name = "rpExport"
+        Me.rpExport.Text = "Druck und Export$"
+        '
+        'rpgExport
+        '
+        Me.rpgExport.ItemLinks.Add(Me.bbiPrintPreview)
+        Me.rpgExport.ItemLinks.Add(Me.bbiExport)
+        Me.rpgExport.ItemLinks.Add(Me.bbiAusdruck)
+        Me.rpgExport.Name = "rpgExport"
+        Me.rpgExport.Text = "Druck und Export$"
+        '
+        'gcForm
+        '
+        Me.gcForm.Controls.Add(Me.xtcZert)
+        Me.gcForm.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gcForm.Location = New System.Drawing.Point(0, 150)
+        Me.gcForm.Name = "gcForm"
+        Me.gcForm.ShowCaption = False
+        Me.gcForm.Size = New System.Drawing.Size(705, 482)
+        Me.gcForm.TabIndex = 2
+        Me.gcForm.Text = "GroupControl1"
+        '
+        'xtcZert
+        '
+        Me.xtcZert.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.xtcZert.Location = New System.Drawing.Point(2, 2)
+        Me.xtcZert.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.xtcZert.Name = "xtcZert"
+        Me.xtcZert.SelectedTabPage = Me.xtpZert
+        Me.xtcZert.Size = New System.Drawing.Size(701, 478)
+        Me.xtcZert.TabIndex = 48
+        Me.xtcZert.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.xtpZert, Me.xtpZertFBG})
+        '
+        'xtpZert
+        '
+        Me.xtpZert.Controls.Add(Me.gcZert)
+        Me.xtpZert.Controls.Add(Me.gcZerti)
+        Me.xtpZert.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.xtpZert.Name = "xtpZert"
+        Me.xtpZert.Size = New System.Drawing.Size(699, 453)
+        Me.xtpZert.Text = "XtraTabPage1"
+        '
+        'gcZert
+        '
+        Me.gcZert.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcZert.EmbeddedNavigator.Buttons.Append.Visible = False
+        Me.gcZert.EmbeddedNavigator.Buttons.CancelEdit.Visible = False
+        Me.gcZert.EmbeddedNavigator.Buttons.Edit.Visible = False
+        Me.gcZert.EmbeddedNavigator.Buttons.EndEdit.Visible = False
+        Me.gcZert.EmbeddedNavigator.Buttons.Remove.Visible = False
+        Me.gcZert.EmbeddedNavigator.TextStringFormat = "Satz {0} von {1}"
+        Me.gcZert.Location = New System.Drawing.Point(5, 5)
+        Me.gcZert.MainView = Me.gvZert
+        Me.gcZert.Name = "gcZert"
+        Me.gcZert.Size = New System.Drawing.Size(690, 130)
+        Me.gcZert.TabIndex = 1
+        Me.gcZert.UseEmbeddedNavigator = True
+        Me.gcZert.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvZert})
+        '
+        'gvZert
+        '
+        Me.gvZert.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+        Me.gvZert.GridControl = Me.gcZert
+        Me.gvZert.Name = "gvZert"
+        Me.gvZert.OptionsBehavior.Editable = False
+        Me.gvZert.OptionsCustomization.CustomizationFormSearchBoxVisible = True
+        Me.gvZert.OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.gvZert.OptionsView.ShowGroupPanel = False
+        '
+        'gcZerti
+        '
+        Me.gcZerti.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcZerti.Controls.Add(Me.uchZertNationen)
+        Me.gcZerti.Controls.Add(Me.uctLogolizenznummer)
+        Me.gcZerti.Controls.Add(Me.uccZertUnzulassig)
+        Me.gcZerti.Controls.Add(Me.ucnZertProzent)
+        Me.gcZerti.Controls.Add(Me.uctZertDokument)
+        Me.gcZerti.Controls.Add(Me.ucrZertBemerkung)
+        Me.gcZerti.Controls.Add(Me.peZertLogo)
+        Me.gcZerti.Controls.Add(Me.ucdZertDatumBis)
+        Me.gcZerti.Controls.Add(Me.ucdZertDatumVon)
+        Me.gcZerti.Controls.Add(Me.uctZertNr)
+        Me.gcZerti.Controls.Add(Me.uchZertArt)
+        Me.gcZerti.Location = New System.Drawing.Point(5, 180)
+        Me.gcZerti.Name = "gcZerti"
+        Me.gcZerti.ShowCaption = False
+        Me.gcZerti.Size = New System.Drawing.Size(690, 270)
+        Me.gcZerti.TabIndex = 47
+        Me.gcZerti.Text = "GroupControl1"
+        '
+        'uctLogolizenznummer
+        '
+        Me.uctLogolizenznummer.Location = New System.Drawing.Point(345, 5)
+        Me.uctLogolizenznummer.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctLogolizenznummer.Name = "uctLogolizenznummer"
+        Me.uctLogolizenznummer.Size = New System.Drawing.Size(340, 20)
+        Me.uctLogolizenznummer.TabIndex = 8
+        Me.uctLogolizenznummer.ValueCaption = "Logolizenznummer$"
+        Me.uctLogolizenznummer.ValueMaxLenght = 50
+        Me.uctLogolizenznummer.ValueSizeLong = True
+        '
+        'uccZertUnzulassig
+        '
+        Me.uccZertUnzulassig.Location = New System.Drawing.Point(5, 145)
+        Me.uccZertUnzulassig.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccZertUnzulassig.Name = "uccZertUnzulassig"
+        Me.uccZertUnzulassig.Size = New System.Drawing.Size(340, 20)
+        Me.uccZertUnzulassig.TabIndex = 6
+        Me.uccZertUnzulassig.ValueCaption = "Unzülassig$"
+        Me.uccZertUnzulassig.ValueEnabled = False
+        '
+        'ucnZertProzent
+        '
+        Me.ucnZertProzent.Location = New System.Drawing.Point(5, 45)
+        Me.ucnZertProzent.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnZertProzent.Name = "ucnZertProzent"
+        Me.ucnZertProzent.Size = New System.Drawing.Size(340, 20)
+        Me.ucnZertProzent.TabIndex = 2
+        Me.ucnZertProzent.ValueCaption = "Prozent$"
+        Me.ucnZertProzent.ValueSize = 3
+        '
+        'uctZertDokument
+        '
+        Me.uctZertDokument.Location = New System.Drawing.Point(5, 105)
+        Me.uctZertDokument.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctZertDokument.Name = "uctZertDokument"
+        Me.uctZertDokument.Size = New System.Drawing.Size(340, 20)
+        Me.uctZertDokument.TabIndex = 5
+        Me.uctZertDokument.TabStop = False
+        Me.uctZertDokument.ValueCaption = "Dokumnet$"
+        Me.uctZertDokument.ValueLock = True
+        Me.uctZertDokument.ValueMaxLenght = 0
+        Me.uctZertDokument.ValueSizeLong = True
+        '
+        'ucrZertBemerkung
+        '
+        Me.ucrZertBemerkung.Location = New System.Drawing.Point(5, 170)
+        Me.ucrZertBemerkung.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucrZertBemerkung.Name = "ucrZertBemerkung"
+        Me.ucrZertBemerkung.Size = New System.Drawing.Size(335, 95)
+        Me.ucrZertBemerkung.TabIndex = 7
+        Me.ucrZertBemerkung.ValueCaption = "Bemerkung$"
+        Me.ucrZertBemerkung.ValueMaxLenght = 2000
+        '
+        'peZertLogo
+        '
+        Me.peZertLogo.Location = New System.Drawing.Point(445, 30)
+        Me.peZertLogo.MenuManager = Me.rcAdr
+        Me.peZertLogo.Name = "peZertLogo"
+        Me.peZertLogo.Properties.PictureStoreMode = DevExpress.XtraEditors.Controls.PictureStoreMode.ByteArray
+        Me.peZertLogo.Properties.ShowZoomSubMenu = DevExpress.Utils.DefaultBoolean.[True]
+        Me.peZertLogo.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Squeeze
+        Me.peZertLogo.Size = New System.Drawing.Size(235, 235)
+        Me.peZertLogo.TabIndex = 9
+        '
+        'ucdZertDatumBis
+        '
+        Me.ucdZertDatumBis.Location = New System.Drawing.Point(5, 85)
+        Me.ucdZertDatumBis.Margin = New System.Windows.Forms.Padding(4)
+        Me.ucdZertDatumBis.Name = "ucdZertDatumBis"
+        Me.ucdZertDatumBis.Size = New System.Drawing.Size(340, 20)
+        Me.ucdZertDatumBis.TabIndex = 4
+        Me.ucdZertDatumBis.Value = ""
+        Me.ucdZertDatumBis.ValueCaption = "Gültig bis$"
+        '
+        'ucdZertDatumVon
+        '
+        Me.ucdZertDatumVon.Location = New System.Drawing.Point(5, 65)
+        Me.ucdZertDatumVon.Margin = New System.Windows.Forms.Padding(4)
+        Me.ucdZertDatumVon.Name = "ucdZertDatumVon"
+        Me.ucdZertDatumVon.Size = New System.Drawing.Size(340, 20)
+        Me.ucdZertDatumVon.TabIndex = 3
+        Me.ucdZertDatumVon.Value = ""
+        Me.ucdZertDatumVon.ValueCaption = "Gültig von$"
+        Me.ucdZertDatumVon.ValueRequired = True
+        '
+        'uctZertNr
+        '
+        Me.uctZertNr.Location = New System.Drawing.Point(5, 25)
+        Me.uctZertNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctZertNr.Name = "uctZertNr"
+        Me.uctZertNr.Size = New System.Drawing.Size(340, 20)
+        Me.uctZertNr.TabIndex = 1
+        Me.uctZertNr.ValueCaption = "Zertifizierungsnummer$"
+        Me.uctZertNr.ValueMaxLenght = 100
+        Me.uctZertNr.ValueSizeLong = True
+        '
+        'uchZertArt
+        '
+        Me.uchZertArt.Location = New System.Drawing.Point(5, 5)
+        Me.uchZertArt.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchZertArt.Name = "uchZertArt"
+        Me.uchZertArt.Size = New System.Drawing.Size(340, 20)
+        Me.uchZertArt.TabIndex = 0
+        Me.uchZertArt.ValueCaption = "Zertifizierungsart$"
+        Me.uchZertArt.valueDataTableSQL = Nothing
+        Me.uchZertArt.ValueModel = Nothing
+        Me.uchZertArt.ValueRequired = True
+        '
+        'xtpZertFBG
+        '
+        Me.xtpZertFBG.Controls.Add(Me.gcZertiFBG)
+        Me.xtpZertFBG.Controls.Add(Me.gcZertFBG)
+        Me.xtpZertFBG.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.xtpZertFBG.Name = "xtpZertFBG"
+        Me.xtpZertFBG.Size = New System.Drawing.Size(699, 401)
+        Me.xtpZertFBG.Text = "XtraTabPage2"
+        '
+        'gcZertiFBG
+        '
+        Me.gcZertiFBG.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcZertiFBG.Controls.Add(Me.uctLogolizenznummerFBG)
+        Me.gcZertiFBG.Controls.Add(Me.uccZertUnzulassigFBG)
+        Me.gcZertiFBG.Controls.Add(Me.ucnZertProzentFBG)
+        Me.gcZertiFBG.Controls.Add(Me.uctZertDokumentFBG)
+        Me.gcZertiFBG.Controls.Add(Me.ucrZertBemerkungFBG)
+        Me.gcZertiFBG.Controls.Add(Me.peZertLogoFBG)
+        Me.gcZertiFBG.Controls.Add(Me.ucdZertDatumBisFBG)
+        Me.gcZertiFBG.Controls.Add(Me.ucdZertDatumVonFBG)
+        Me.gcZertiFBG.Controls.Add(Me.uctZertNrFBG)
+        Me.gcZertiFBG.Controls.Add(Me.uchZertArtFBG)
+        Me.gcZertiFBG.Location = New System.Drawing.Point(5, 158)
+        Me.gcZertiFBG.Name = "gcZertiFBG"
+        Me.gcZertiFBG.ShowCaption = False
+        Me.gcZertiFBG.Size = New System.Drawing.Size(690, 240)
+        Me.gcZertiFBG.TabIndex = 48
+        Me.gcZertiFBG.Text = "GroupControl1"
+        '
+        'uctLogolizenznummerFBG
+        '
+        Me.uctLogolizenznummerFBG.Location = New System.Drawing.Point(350, 5)
+        Me.uctLogolizenznummerFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctLogolizenznummerFBG.Name = "uctLogolizenznummerFBG"
+        Me.uctLogolizenznummerFBG.Size = New System.Drawing.Size(340, 20)
+        Me.uctLogolizenznummerFBG.TabIndex = 9
+        Me.uctLogolizenznummerFBG.ValueCaption = "Logolizenznummer$"
+        Me.uctLogolizenznummerFBG.ValueMaxLenght = 50
+        Me.uctLogolizenznummerFBG.ValueSizeLong = True
+        '
+        'uccZertUnzulassigFBG
+        '
+        Me.uccZertUnzulassigFBG.Location = New System.Drawing.Point(5, 125)
+        Me.uccZertUnzulassigFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccZertUnzulassigFBG.Name = "uccZertUnzulassigFBG"
+        Me.uccZertUnzulassigFBG.Size = New System.Drawing.Size(340, 20)
+        Me.uccZertUnzulassigFBG.TabIndex = 6
+        Me.uccZertUnzulassigFBG.ValueCaption = "Unzülassig$"
+        Me.uccZertUnzulassigFBG.ValueEnabled = False
+        '
+        'ucnZertProzentFBG
+        '
+        Me.ucnZertProzentFBG.Location = New System.Drawing.Point(5, 45)
+        Me.ucnZertProzentFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnZertProzentFBG.Name = "ucnZertProzentFBG"
+        Me.ucnZertProzentFBG.Size = New System.Drawing.Size(340, 20)
+        Me.ucnZertProzentFBG.TabIndex = 2
+        Me.ucnZertProzentFBG.ValueCaption = "Prozent$"
+        Me.ucnZertProzentFBG.ValueSize = 3
+        '
+        'uctZertDokumentFBG
+        '
+        Me.uctZertDokumentFBG.Location = New System.Drawing.Point(5, 105)
+        Me.uctZertDokumentFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctZertDokumentFBG.Name = "uctZertDokumentFBG"
+        Me.uctZertDokumentFBG.Size = New System.Drawing.Size(340, 20)
+        Me.uctZertDokumentFBG.TabIndex = 5
+        Me.uctZertDokumentFBG.TabStop = False
+        Me.uctZertDokumentFBG.ValueCaption = "Dokumnet$"
+        Me.uctZertDokumentFBG.ValueLock = True
+        Me.uctZertDokumentFBG.ValueMaxLenght = 0
+        Me.uctZertDokumentFBG.ValueSizeLong = True
+        '
+        'ucrZertBemerkungFBG
+        '
+        Me.ucrZertBemerkungFBG.Location = New System.Drawing.Point(5, 145)
+        Me.ucrZertBemerkungFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucrZertBemerkungFBG.Name = "ucrZertBemerkungFBG"
+        Me.ucrZertBemerkungFBG.Size = New System.Drawing.Size(335, 90)
+        Me.ucrZertBemerkungFBG.TabIndex = 7
+        Me.ucrZertBemerkungFBG.ValueCaption = "Bemerkung$"
+        Me.ucrZertBemerkungFBG.ValueMaxLenght = 2000
+        '
+        'peZertLogoFBG
+        '
+        Me.peZertLogoFBG.Location = New System.Drawing.Point(450, 30)
+        Me.peZertLogoFBG.MenuManager = Me.rcAdr
+        Me.peZertLogoFBG.Name = "peZertLogoFBG"
+        Me.peZertLogoFBG.Properties.PictureStoreMode = DevExpress.XtraEditors.Controls.PictureStoreMode.ByteArray
+        Me.peZertLogoFBG.Properties.ShowZoomSubMenu = DevExpress.Utils.DefaultBoolean.[True]
+        Me.peZertLogoFBG.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Squeeze
+        Me.peZertLogoFBG.Size = New System.Drawing.Size(240, 205)
+        Me.peZertLogoFBG.TabIndex = 8
+        '
+        'ucdZertDatumBisFBG
+        '
+        Me.ucdZertDatumBisFBG.Location = New System.Drawing.Point(5, 85)
+        Me.ucdZertDatumBisFBG.Margin = New System.Windows.Forms.Padding(4)
+        Me.ucdZertDatumBisFBG.Name = "ucdZertDatumBisFBG"
+        Me.ucdZertDatumBisFBG.Size = New System.Drawing.Size(340, 20)
+        Me.ucdZertDatumBisFBG.TabIndex = 4
+        Me.ucdZertDatumBisFBG.Value = ""
+        Me.ucdZertDatumBisFBG.ValueCaption = "Gültig bis$"
+        '
+        'ucdZertDatumVonFBG
+        '
+        Me.ucdZertDatumVonFBG.Location = New System.Drawing.Point(5, 65)
+        Me.ucdZertDatumVonFBG.Margin = New System.Windows.Forms.Padding(4)
+        Me.ucdZertDatumVonFBG.Name = "ucdZertDatumVonFBG"
+        Me.ucdZertDatumVonFBG.Size = New System.Drawing.Size(340, 20)
+        Me.ucdZertDatumVonFBG.TabIndex = 3
+        Me.ucdZertDatumVonFBG.Value = ""
+        Me.ucdZertDatumVonFBG.ValueCaption = "Gültig von$"
+        Me.ucdZertDatumVonFBG.ValueRequired = True
+        '
+        'uctZertNrFBG
+        '
+        Me.uctZertNrFBG.Location = New System.Drawing.Point(5, 25)
+        Me.uctZertNrFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctZertNrFBG.Name = "uctZertNrFBG"
+        Me.uctZertNrFBG.Size = New System.Drawing.Size(340, 20)
+        Me.uctZertNrFBG.TabIndex = 1
+        Me.uctZertNrFBG.ValueCaption = "Zertifizierungsnummer$"
+        Me.uctZertNrFBG.ValueMaxLenght = 100
+        Me.uctZertNrFBG.ValueSizeLong = True
+        '
+        'uchZertArtFBG
+        '
+        Me.uchZertArtFBG.Location = New System.Drawing.Point(5, 5)
+        Me.uchZertArtFBG.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchZertArtFBG.Name = "uchZertArtFBG"
+        Me.uchZertArtFBG.Size = New System.Drawing.Size(340, 20)
+        Me.uchZertArtFBG.TabIndex = 0
+        Me.uchZertArtFBG.ValueCaption = "Zertifizierungsart$"
+        Me.uchZertArtFBG.valueDataTableSQL = Nothing
+        Me.uchZertArtFBG.ValueModel = Nothing
+        Me.uchZertArtFBG.ValueRequired = True
+        '
+        'gcZertFBG
+        '
+        Me.gcZertFBG.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcZertFBG.EmbeddedNavigator.Buttons.Append.Visible = False
+        Me.gcZertFBG.EmbeddedNavigator.Buttons.CancelEdit.Visible = False
+        Me.gcZertFBG.EmbeddedNavigator.Buttons.Edit.Visible = False
+        Me.gcZertFBG.EmbeddedNavigator.Buttons.EndEdit.Visible = False
+        Me.gcZertFBG.EmbeddedNavigator.Buttons.Remove.Visible = False
+        Me.gcZertFBG.EmbeddedNavigator.TextStringFormat = "Satz {0} von {1}"
+        Me.gcZertFBG.Location = New System.Drawing.Point(5, 5)
+        Me.gcZertFBG.MainView = Me.gvZertFBG
+        Me.gcZertFBG.Name = "gcZertFBG"
+        Me.gcZertFBG.Size = New System.Drawing.Size(688, 150)
+        Me.gcZertFBG.TabIndex = 2
+        Me.gcZertFBG.UseEmbeddedNavigator = True
+        Me.gcZertFBG.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.gvZertFBG})
+        '
+        'gvZertFBG
+        '
+        Me.gvZertFBG.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.RowFocus
+        Me.gvZertFBG.GridControl = Me.gcZertFBG
+        Me.gvZertFBG.Name = "gvZertFBG"
+        Me.gvZertFBG.OptionsBehavior.Editable = False
+        Me.gvZertFBG.OptionsCustomization.CustomizationFormSearchBoxVisible = True
+        Me.gvZertFBG.OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.gvZertFBG.OptionsView.ShowGroupPanel = False
+        '
+        'uchZertNationen
+        '
+        Me.uchZertNationen.Location = New System.Drawing.Point(5, 125)
+        Me.uchZertNationen.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchZertNationen.Name = "uchZertNationen"
+        Me.uchZertNationen.Size = New System.Drawing.Size(340, 20)
+        Me.uchZertNationen.TabIndex = 10
+        Me.uchZertNationen.ValueCaption = "Nationen$"
+        Me.uchZertNationen.valueDataTableSQL = Nothing
+        Me.uchZertNationen.ValueModel = Nothing
+        '
+        'ucAdrTabZert
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.gcForm)
+        Me.Controls.Add(Me.rcAdr)
+        Me.MinimumSize = New System.Drawing.Size(705, 580)
+        Me.Name = "ucAdrTabZert"
+        Me.Size = New System.Drawing.Size(705, 632)
+        CType(Me.rcAdr, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pmReport, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcForm, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcForm.ResumeLayout(False)
+        CType(Me.xtcZert, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.xtcZert.ResumeLayout(False)
+        Me.xtpZert.ResumeLayout(False)
+        CType(Me.gcZert, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gvZert, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcZerti, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcZerti.ResumeLayout(False)
+        CType(Me.peZertLogo.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.xtpZertFBG.ResumeLayout(False)
+        CType(Me.gcZertiFBG, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcZertiFBG.ResumeLayout(False)
+        CType(Me.peZertLogoFBG.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcZertFBG, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gvZertFBG, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,241 @@
+Imports DevExpress.Pdf
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Controls
+Imports DevExpress.XtraTreeList
+Imports DevExpress.XtraTreeList.Columns
+Imports System
+Imports System.ComponentModel
+Imports System.Drawing
+Imports System.Windows.Forms
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ucPDF_Anotation
+    Inherits XtraUserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If (components IsNot Nothing) Then
+                components.Dispose()
+            End If
+
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.annotationsSplitContainerControl = New SplitContainerControl()
+        Me.panelAnnotationsHeader = New PanelControl()
+        Me.labelAnnotationList = New LabelControl()
+        Me.treeList = New TreeList()
+        Me.titleColumn = New TreeListColumn()
+        Me.propertyGridControl = New DevExpress.XtraVerticalGrid.PropertyGridControl()
+        Me.barManager = New BarManager(Me.components)
+        Me.barDockControlTop = New BarDockControl()
+        Me.barDockControlBottom = New BarDockControl()
+        Me.barDockControlLeft = New BarDockControl()
+        Me.barDockControlRight = New BarDockControl()
+        Me.deleteAnnotationItem = New BarButtonItem()
+        Me.barAndDockingController = New BarAndDockingController(Me.components)
+        CType(Me.annotationsSplitContainerControl, ISupportInitialize).BeginInit()
+        Me.annotationsSplitContainerControl.SuspendLayout()
+        CType(Me.panelAnnotationsHeader, ISupportInitialize).BeginInit()
+        Me.panelAnnotationsHeader.SuspendLayout()
+        CType(Me.treeList, ISupportInitialize).BeginInit()
+        CType(Me.propertyGridControl,ISupportInitialize).BeginInit
+        CType(Me.barManager,ISupportInitialize).BeginInit
+        CType(Me.barAndDockingController,ISupportInitialize).BeginInit
+        Me.SuspendLayout
+        '
+        'annotationsSplitContainerControl
+        '
+        Me.annotationsSplitContainerControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.annotationsSplitContainerControl.Horizontal = false
+        Me.annotationsSplitContainerControl.Location = New System.Drawing.Point(0, 0)
+        Me.annotationsSplitContainerControl.Margin = New System.Windows.Forms.Padding(2)
+        Me.annotationsSplitContainerControl.Name = "annotationsSplitContainerControl"
+        '
+        'annotationsSplitContainerControl.Panel1
+        '
+        Me.annotationsSplitContainerControl.Panel1.Controls.Add(Me.panelAnnotationsHeader)
+        Me.annotationsSplitContainerControl.Panel1.Controls.Add(Me.treeList)
+        Me.annotationsSplitContainerControl.Panel1.Text = "Panel1"
+        '
+        'annotationsSplitContainerControl.Panel2
+        '
+        Me.annotationsSplitContainerControl.Panel2.Controls.Add(Me.propertyGridControl)
+        Me.annotationsSplitContainerControl.Panel2.Text = "Panel2"
+        Me.annotationsSplitContainerControl.Size = New System.Drawing.Size(350, 509)
+        Me.annotationsSplitContainerControl.SplitterPosition = 277
+        Me.annotationsSplitContainerControl.TabIndex = 1
+        Me.annotationsSplitContainerControl.Text = "splitContainerControl1"
+        '
+        'panelAnnotationsHeader
+        '
+        Me.panelAnnotationsHeader.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left)  _
+            Or System.Windows.Forms.AnchorStyles.Right,System.Windows.Forms.AnchorStyles)
+        Me.panelAnnotationsHeader.Controls.Add(Me.labelAnnotationList)
+        Me.panelAnnotationsHeader.Location = New System.Drawing.Point(0, -1)
+        Me.panelAnnotationsHeader.Margin = New System.Windows.Forms.Padding(2)
+        Me.panelAnnotationsHeader.Name = "panelAnnotationsHeader"
+        Me.panelAnnotationsHeader.Size = New System.Drawing.Size(350, 15)
+        Me.panelAnnotationsHeader.TabIndex = 9
+        '
+        'labelAnnotationList
+        '
+        Me.labelAnnotationList.Location = New System.Drawing.Point(5, 1)
+        Me.labelAnnotationList.Margin = New System.Windows.Forms.Padding(2)
+        Me.labelAnnotationList.Name = "labelAnnotationList"
+        Me.labelAnnotationList.Size = New System.Drawing.Size(124, 13)
+        Me.labelAnnotationList.TabIndex = 0
+        Me.labelAnnotationList.Text = "Text markup annotations:"
+        '
+        'treeList
+        '
+        Me.treeList.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom)  _
+            Or System.Windows.Forms.AnchorStyles.Left)  _
+            Or System.Windows.Forms.AnchorStyles.Right,System.Windows.Forms.AnchorStyles)
+        Me.treeList.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.treeList.Columns.AddRange(New DevExpress.XtraTreeList.Columns.TreeListColumn() {Me.titleColumn})
+        Me.treeList.Cursor = System.Windows.Forms.Cursors.Default
+        Me.treeList.FixedLineWidth = 1
+        Me.treeList.KeyFieldName = "Id"
+        Me.treeList.Location = New System.Drawing.Point(0, 15)
+        Me.treeList.Margin = New System.Windows.Forms.Padding(2)
+        Me.treeList.MinWidth = 16
+        Me.treeList.Name = "treeList"
+        Me.treeList.OptionsBehavior.Editable = false
+        Me.treeList.OptionsClipboard.AllowCopy = DevExpress.Utils.DefaultBoolean.False
+        Me.treeList.OptionsSelection.EnableAppearanceFocusedCell = false
+        Me.treeList.OptionsSelection.KeepSelectedOnClick = false
+        Me.treeList.OptionsView.FocusRectStyle = DrawFocusRectStyle.None
+        Me.treeList.OptionsView.ShowColumns = false
+        Me.treeList.OptionsView.ShowHorzLines = false
+        Me.treeList.OptionsView.ShowIndicator = false
+        Me.treeList.OptionsView.ShowVertLines = false
+        Me.treeList.ParentFieldName = "PageNumber"
+        Me.treeList.Size = New System.Drawing.Size(346, 263)
+        Me.treeList.TabIndex = 0
+        Me.treeList.TreeLevelWidth = 12
+        '
+        'titleColumn
+        '
+        Me.titleColumn.Caption = "titleColumn"
+        Me.titleColumn.FieldName = "Title"
+        Me.titleColumn.MinWidth = 16
+        Me.titleColumn.Name = "titleColumn"
+        Me.titleColumn.Visible = true
+        Me.titleColumn.VisibleIndex = 0
+        Me.titleColumn.Width = 50
+        '
+        'propertyGridControl
+        '
+        Me.propertyGridControl.BandsInterval = 1
+        Me.propertyGridControl.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        Me.propertyGridControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.propertyGridControl.Location = New System.Drawing.Point(0, 0)
+        Me.propertyGridControl.Margin = New System.Windows.Forms.Padding(2)
+        Me.propertyGridControl.Name = "propertyGridControl"
+        Me.propertyGridControl.OptionsView.FixedLineWidth = 1
+        Me.propertyGridControl.Size = New System.Drawing.Size(350, 222)
+        Me.propertyGridControl.TabIndex = 0
+        '
+        'barManager
+        '
+        Me.barManager.DockControls.Add(Me.barDockControlTop)
+        Me.barManager.DockControls.Add(Me.barDockControlBottom)
+        Me.barManager.DockControls.Add(Me.barDockControlLeft)
+        Me.barManager.DockControls.Add(Me.barDockControlRight)
+        Me.barManager.Form = Me
+        Me.barManager.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.deleteAnnotationItem})
+        '
+        'barDockControlTop
+        '
+        Me.barDockControlTop.CausesValidation = false
+        Me.barDockControlTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barDockControlTop.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlTop.Manager = Me.barManager
+        Me.barDockControlTop.Margin = New System.Windows.Forms.Padding(2)
+        Me.barDockControlTop.Size = New System.Drawing.Size(350, 0)
+        '
+        'barDockControlBottom
+        '
+        Me.barDockControlBottom.CausesValidation = false
+        Me.barDockControlBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barDockControlBottom.Location = New System.Drawing.Point(0, 509)
+        Me.barDockControlBottom.Manager = Me.barManager
+        Me.barDockControlBottom.Margin = New System.Windows.Forms.Padding(2)
+        Me.barDockControlBottom.Size = New System.Drawing.Size(350, 0)
+        '
+        'barDockControlLeft
+        '
+        Me.barDockControlLeft.CausesValidation = false
+        Me.barDockControlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.barDockControlLeft.Location = New System.Drawing.Point(0, 0)
+        Me.barDockControlLeft.Manager = Me.barManager
+        Me.barDockControlLeft.Margin = New System.Windows.Forms.Padding(2)
+        Me.barDockControlLeft.Size = New System.Drawing.Size(0, 509)
+        '
+        'barDockControlRight
+        '
+        Me.barDockControlRight.CausesValidation = false
+        Me.barDockControlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.barDockControlRight.Location = New System.Drawing.Point(350, 0)
+        Me.barDockControlRight.Manager = Me.barManager
+        Me.barDockControlRight.Margin = New System.Windows.Forms.Padding(2)
+        Me.barDockControlRight.Size = New System.Drawing.Size(0, 509)
+        '
+        'deleteAnnotationItem
+        '
+        Me.deleteAnnotationItem.Caption = "Delete current annotation"
+        Me.deleteAnnotationItem.Id = 0
+        Me.deleteAnnotationItem.Name = "deleteAnnotationItem"
+        '
+        'ucPDF_Anotation
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.annotationsSplitContainerControl)
+        Me.Controls.Add(Me.barDockControlLeft)
+        Me.Controls.Add(Me.barDockControlRight)
+        Me.Controls.Add(Me.barDockControlBottom)
+        Me.Controls.Add(Me.barDockControlTop)
+        Me.Name = "ucPDF_Anotation"
+        Me.Size = New System.Drawing.Size(350, 509)
+        CType(Me.annotationsSplitContainerControl,ISupportInitialize).EndInit
+        Me.annotationsSplitContainerControl.ResumeLayout(false)
+        CType(Me.panelAnnotationsHeader,ISupportInitialize).EndInit
+        Me.panelAnnotationsHeader.ResumeLayout(false)
+        Me.panelAnnotationsHeader.PerformLayout
+        CType(Me.treeList,ISupportInitialize).EndInit
+        CType(Me.propertyGridControl,ISupportInitialize).EndInit
+        CType(Me.barManager,ISupportInitialize).EndInit
+        CType(Me.barAndDockingController,ISupportInitialize).EndInit
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+End Sub
+
+    Private WithEvents annotationsSplitContainerControl As SplitContainerControl
+    Private WithEvents panelAnnotationsHeader As PanelControl
+    Private WithEvents labelAnnotationList As LabelControl
+    Private WithEvents treeList As TreeList
+    Private WithEvents titleColumn As TreeListColumn
+    Private WithEvents barManager As BarManager
+    Private WithEvents barDockControlTop As BarDockControl
+    Private WithEvents barDockControlBottom As BarDockControl
+    Private WithEvents barDockControlLeft As BarDockControl
+    Private WithEvents barDockControlRight As BarDockControl
+    Private WithEvents deleteAnnotationItem As BarButtonItem
+    Private WithEvents barAndDockingController As BarAndDockingController
+    Friend WithEvents propertyGridControl As DevExpress.XtraVerticalGrid.PropertyGridControl
+End Class

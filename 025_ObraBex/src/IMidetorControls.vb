@@ -1,0 +1,56 @@
+Imports DevExpress.Utils
+
+Public Enum MidetorCaptionPosition
+    Left
+    Top
+    NoCaption
+    InlineCaption
+End Enum
+Public Enum MidetorEditorSize
+    Normal
+    ''' <summary>
+    ''' Bracketed because Long is a VB keyword; referenced as MidetorEditorSize.Long.
+    ''' </summary>
+    [Long]
+    Custom
+End Enum
+
+Public Interface IMidetorControls
+
+    Event ValueChanged()
+    Event ValueEditChanged()
+
+    ''' <summary>
+    ''' ByRef lets a handler replace the args object, and the raiser then sees the substitute.
+    ''' </summary>
+    Event ValueKeyPress(ByRef e As System.Windows.Forms.KeyPressEventArgs)
+
+    Event ValuePressCtrl()
+    Event ValuePressEnter()
+    Event ValuePressTab(ByVal forward As Boolean)
+
+    ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl
+    ReadOnly Property Label As DevExpress.XtraEditors.LabelControl
+    Sub SetToolTipDelegate(ByVal toolTip As ToolTipDelegate)
+    Sub SetCustStringDelegate(ByVal custString As CustStringDelegate)
+    Sub SetHelpSystemDelegate(ByVal custString As HelpSystemDelegate)
+
+    Property ValueEdit() As Object
+    Property ValueLock() As Boolean
+    Property ValueRequired() As Boolean
+    Property ValueEnabled As Boolean
+    Property ValueCaption As String
+    Property ValueCustomWidth As Integer
+    Property ValueCaptionToolTip() As String
+    Property ValueEditorSize() As MidetorEditorSize
+    Property ValueCaptionPosition() As MidetorCaptionPosition
+
+    ''' <summary>
+    ''' Write-only, so callers cannot read back the tooltip they assigned.
+    ''' </summary>
+    WriteOnly Property ValueSuperTip As SuperToolTip
+
+    Property ValueLocParentControlName As String
+    Property ValueLocCaptionStringId As Integer
+
+End Interface

@@ -1,0 +1,4 @@
+Imports ObtaTro.DxReport
+Public Class C_ReportTablePivotGenerator
+
+End Class

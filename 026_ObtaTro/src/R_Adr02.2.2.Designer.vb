@@ -1,0 +1,4 @@
+Partial Class R_Adr02
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class R_WPV01
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

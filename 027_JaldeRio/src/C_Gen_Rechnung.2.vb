@@ -1,0 +1,7 @@
+Imports System.Data.Common
+Imports CalbeTra
+
+Partial Public Class C_Gen_Rechnung
+    Inherits GenModule
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class F_BRIRIVO_Anlieferbestatig
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcTA As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcData As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rpWeitereFunktionen As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgErweiterteSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents xtcTransAuft As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpStatus As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents bbiKoordinaten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSenden As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiStorno As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bciFreigaben As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents rpgDruck As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents bsiRepTemplate As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiDruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiReportPreview As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents ucLogistikStatus As ObneZo.ucBRIRIVO_GridStatus
+    Friend WithEvents bciStorniert As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents ucControlsALB As ObneZo.ucBRIRIVO_ControlsALB
+    Friend WithEvents bbiCreateVorlage As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtpFreidaten As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents ucControlsFrei As ObneZo.ucBRIRIVO_ControlsALBFrei
+    Friend WithEvents xtpEUDR As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents bbiEUDR_Add As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEUDR_Del As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgEUDR As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents ucEudrData As CalneRio.ucEUDRGrid
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents bbiEUDR_New As DevExpress.XtraBars.BarButtonItem
+End Class

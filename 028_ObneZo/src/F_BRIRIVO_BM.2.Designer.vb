@@ -1,0 +1,54 @@
+Partial Class F_BRIRIVO_BM
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcBereitsMeldung As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcData As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents bbiKoordinaten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpWeitereFunktionen As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgErweiterteSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiSollmengeLiefer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bciFreigaben As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciStorniert As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bbiTransportauftrag As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtcTransAuft As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpAbfrachtungsMeldung As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBilder As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcBilder As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvBilder As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents peBilder As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents xtpStatus As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents bbiNeuAbfOrt As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiReportPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgDruck As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiDruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiRepTemplate As DevExpress.XtraBars.BarSubItem
+    Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiBildExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSenden As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiStorno As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,1429 @@
+Partial Class F_BRIRIVO_TA_Anderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        components = New ComponentModel.Container()
+        Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(F_BRIRIVO_TA_Anderung))
+        Dim EditorButtonImageOptions1 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+        Dim SerializableAppearanceObject1 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject2 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject3 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject4 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim EditorButtonImageOptions2 As DevExpress.XtraEditors.Controls.EditorButtonImageOptions = New DevExpress.XtraEditors.Controls.EditorButtonImageOptions()
+        Dim SerializableAppearanceObject5 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject6 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject7 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Dim SerializableAppearanceObject8 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
+        Me.rcAdr = New DevExpress.XtraBars.Ribbon.RibbonControl()
+        Me.badcHABAnderungDx = New DevExpress.XtraBars.BarAndDockingController(Me.components)
+        Me.svgImageSmall = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.bbiClose = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAuswahlFields = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiLoschenAlles = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAbfrageAnzeigen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiSerienAnderung = New DevExpress.XtraBars.BarButtonItem()
+        Me.BarListItem1 = New DevExpress.XtraBars.BarListItem()
+        Me.bsiInfo = New DevExpress.XtraBars.BarStaticItem()
+        Me.bbiSerienAnderungSend = New DevExpress.XtraBars.BarButtonItem()
+        Me.svgImageLarge = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.rpMainMenu = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgSpecialAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgClose = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.RibbonStatusBar = New DevExpress.XtraBars.Ribbon.RibbonStatusBar()
+        Me.pmExport = New DevExpress.XtraBars.PopupMenu(Me.components)
+        Me.gcForm = New DevExpress.XtraEditors.GroupControl()
+        Me.gcKopf2 = New DevExpress.XtraEditors.GroupControl()
+        Me.teDatumBis = New DevExpress.XtraEditors.TimeEdit()
+        Me.teDatumVon = New DevExpress.XtraEditors.TimeEdit()
+        Me.uchAbholadresse = New ObraBex.ucHelp()
+        Me.uchFahrer = New ObraBex.ucHelp()
+        Me.uchAdrErsteller = New ObraBex.ucHelp()
+        Me.uchFrachtZahler = New ObraBex.ucHelp()
+        Me.uchAbfOrt = New ObraBex.ucHelp()
+        Me.uchGKL = New ObraBex.ucHelp()
+        Me.uchHolzsorte = New ObraBex.ucHelp()
+        Me.uchLogistikoordinator = New ObraBex.ucHelp()
+        Me.ucnMenge = New ObraBex.ucNumber()
+        Me.uccVorfracht = New ObraBex.ucCheckbox()
+        Me.uchHolzart = New ObraBex.ucHelp()
+        Me.uchME = New ObraBex.ucHelp()
+        Me.uctTransportmittelNr = New ObraBex.ucText()
+        Me.ucrBemerkung = New ObraBex.ucRTF()
+        Me.uccImmerBefahrbar = New ObraBex.ucCheckbox()
+        Me.uctGeoLat = New ObraBex.ucText()
+        Me.ucdAbfuhrBis = New ObraBex.ucDate()
+        Me.uctGeoLong = New ObraBex.ucText()
+        Me.uctGeoPositionLong = New ObraBex.ucText()
+        Me.ucdAbfuhrVon = New ObraBex.ucDate()
+        Me.uctGeoPositionLat = New ObraBex.ucText()
+        Me.uchTransportmittel = New ObraBex.ucHelp()
+        Me.uchLieferadresse = New ObraBex.ucHelp()
+        Me.uchSublieferant = New ObraBex.ucHelp()
+        Me.uchLogistikansprechpartner = New ObraBex.ucHelp()
+        Me.uchTransporteur = New ObraBex.ucHelp()
+        Me.uchLieferant = New ObraBex.ucHelp()
+        Me.uchEinkaufer = New ObraBex.ucHelp()
+        Me.uchKunde = New ObraBex.ucHelp()
+        Me.gcKopf1 = New DevExpress.XtraEditors.GroupControl()
+        Me.uchJALVEVIAKonfig = New ObraBex.ucHelp()
+        Me.uctLieferantenProjekt = New ObraBex.ucText()
+        Me.uctTransportbedarf = New ObraBex.ucText()
+        Me.uctBeschrankungen = New ObraBex.ucText()
+        Me.uctAuftragNr = New ObraBex.ucText()
+        Me.uchAuftrag = New ObraBex.ucHelp()
+        Me.uctVertragTranspNr = New ObraBex.ucText()
+        Me.uchVertragTransport = New ObraBex.ucHelp()
+        Me.uctVertragKVNr = New ObraBex.ucText()
+        Me.uctVertragKundeNr = New ObraBex.ucText()
+        Me.uchVertragKunde = New ObraBex.ucHelp()
+        Me.uchACLOrg = New ObraBex.ucHelp()
+        Me.uchBereitsmeldungNr = New ObraBex.ucHelp()
+        Me.uchVertragKV = New ObraBex.ucHelp()
+        Me.uctTANrExt = New ObraBex.ucText()
+        Me.uchRestMengeEinheit = New ObraBex.ucHelp()
+        Me.ucnRestmenge = New ObraBex.ucNumber()
+        CType(Me.rcAdr, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.badcHABAnderungDx, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcForm.SuspendLayout()
+        CType(Me.gcKopf2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcKopf2.SuspendLayout()
+        CType(Me.teDatumBis.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.teDatumVon.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcKopf1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcKopf1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'rcAdr
+        '
+        Me.rcAdr.ApplicationButtonImageOptions.Image = CType(resources.GetObject("rcAdr.ApplicationButtonImageOptions.Image"), System.Drawing.Image)
+        Me.rcAdr.Controller = Me.badcHABAnderungDx
+        Me.rcAdr.ExpandCollapseItem.Id = 0
+        Me.rcAdr.Images = Me.svgImageSmall
+        Me.rcAdr.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcAdr.ExpandCollapseItem, Me.bbiClose, Me.bbiAuswahlFields, Me.bbiLoschenAlles, Me.bbiAbfrageAnzeigen, Me.bbiSerienAnderung, Me.BarListItem1, Me.bsiInfo, Me.bbiSerienAnderungSend})
+        Me.rcAdr.LargeImages = Me.svgImageLarge
+        Me.rcAdr.Location = New System.Drawing.Point(0, 0)
+        Me.rcAdr.MaxItemId = 12
+        Me.rcAdr.Name = "rcAdr"
+        Me.rcAdr.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu})
+        Me.rcAdr.ShowApplicationButton = DevExpress.Utils.DefaultBoolean.[True]
+        Me.rcAdr.Size = New System.Drawing.Size(750, 158)
+        Me.rcAdr.StatusBar = Me.RibbonStatusBar
+        '
+        'badcHABAnderungDx
+        '
+        Me.badcHABAnderungDx.PaintStyleName = "Skin"
+        Me.badcHABAnderungDx.PropertiesBar.AllowLinkLighting = False
+        Me.badcHABAnderungDx.PropertiesDocking.ViewStyle = DevExpress.XtraBars.Docking2010.Views.DockingViewStyle.Light
+        '
+        'svgImageSmall
+        '
+        Me.svgImageSmall.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'bbiClose
+        '
+        Me.bbiClose.Caption = "Schließen$"
+        Me.bbiClose.Id = 1
+        Me.bbiClose.ImageOptions.ImageKey = "close"
+        Me.bbiClose.ImageOptions.LargeImageKey = "close"
+        Me.bbiClose.Name = "bbiClose"
+        Me.bbiClose.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'bbiAuswahlFields
+        '
+        Me.bbiAuswahlFields.Caption = "Auswahl Felder$"
+        Me.bbiAuswahlFields.Id = 2
+        Me.bbiAuswahlFields.ImageOptions.ImageKey = "tableautofitcontents"
+        Me.bbiAuswahlFields.ImageOptions.LargeImageKey = "tableautofitcontents"
+        Me.bbiAuswahlFields.Name = "bbiAuswahlFields"
+        '
+        'bbiLoschenAlles
+        '
+        Me.bbiLoschenAlles.Caption = "Alles löschen$"
+        Me.bbiLoschenAlles.Id = 3
+        Me.bbiLoschenAlles.ImageOptions.ImageKey = "actions_trash"
+        Me.bbiLoschenAlles.ImageOptions.LargeImageKey = "actions_trash"
+        Me.bbiLoschenAlles.Name = "bbiLoschenAlles"
+        '
+        'bbiAbfrageAnzeigen
+        '
+        Me.bbiAbfrageAnzeigen.Caption = "Anzeigen$"
+        Me.bbiAbfrageAnzeigen.CloseRadialMenuOnItemClick = True
+        Me.bbiAbfrageAnzeigen.Id = 4
+        Me.bbiAbfrageAnzeigen.ImageOptions.ImageKey = "singlemasterfilter"
+        Me.bbiAbfrageAnzeigen.ImageOptions.LargeImageKey = "singlemasterfilter"
+        Me.bbiAbfrageAnzeigen.Name = "bbiAbfrageAnzeigen"
+        '
+        'bbiSerienAnderung
+        '
+        Me.bbiSerienAnderung.Caption = "Serienänderung$"
+        Me.bbiSerienAnderung.CausesValidation = True
+        Me.bbiSerienAnderung.Id = 5
+        Me.bbiSerienAnderung.ImageOptions.ImageKey = "trackingchanges_allmarkup"
+        Me.bbiSerienAnderung.ImageOptions.LargeImageKey = "trackingchanges_allmarkup"
+        Me.bbiSerienAnderung.Name = "bbiSerienAnderung"
+        '
+        'BarListItem1
+        '
+        Me.BarListItem1.Caption = "BarListItem1"
+        Me.BarListItem1.CategoryGuid = New System.Guid("6ffddb2b-9015-4d97-a4c1-91613e0ef537")
+        Me.BarListItem1.Id = 1
+        Me.BarListItem1.Name = "BarListItem1"
+        '
+        'bsiInfo
+        '
+        Me.bsiInfo.Caption = "Anzahl$"
+        Me.bsiInfo.Id = 4
+        Me.bsiInfo.ImageOptions.ImageKey = "imageimport"
+        Me.bsiInfo.Name = "bsiInfo"
+        Me.bsiInfo.PaintStyle = DevExpress.XtraBars.BarItemPaintStyle.CaptionGlyph
+        '
+        'bbiSerienAnderungSend
+        '
+        Me.bbiSerienAnderungSend.Caption = "Serienänderung and senden$"
+        Me.bbiSerienAnderungSend.CausesValidation = True
+        Me.bbiSerienAnderungSend.Id = 11
+        Me.bbiSerienAnderungSend.ImageOptions.ImageKey = "glyph_mail"
+        Me.bbiSerienAnderungSend.ImageOptions.LargeImageKey = "glyph_mail"
+        Me.bbiSerienAnderungSend.Name = "bbiSerienAnderungSend"
+        '
+        'svgImageLarge
+        '
+        Me.svgImageLarge.ImageSize = New System.Drawing.Size(32, 32)
+        Me.svgImageLarge.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'rpMainMenu
+        '
+        Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgSpecialAktionen, Me.rpgClose})
+        Me.rpMainMenu.Name = "rpMainMenu"
+        Me.rpMainMenu.Text = "Hauptmenu$"
+        '
+        'rpgSpecialAktionen
+        '
+        Me.rpgSpecialAktionen.AllowTextClipping = False
+        Me.rpgSpecialAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiAuswahlFields)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiLoschenAlles)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiAbfrageAnzeigen, True)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiSerienAnderung)
+        Me.rpgSpecialAktionen.ItemLinks.Add(Me.bbiSerienAnderungSend)
+        Me.rpgSpecialAktionen.Name = "rpgSpecialAktionen"
+        Me.rpgSpecialAktionen.Text = "Spezial Aktionen$"
+        '
+        'rpgClose
+        '
+        Me.rpgClose.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+        Me.rpgClose.Name = "rpgClose"
+        Me.rpgClose.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+        Me.rpgClose.Text = "Beenden$"
+        '
+        'RibbonStatusBar
+        '
+        Me.RibbonStatusBar.ItemLinks.Add(Me.bsiInfo)
+        Me.RibbonStatusBar.Location = New System.Drawing.Point(0, 826)
+        Me.RibbonStatusBar.Name = "RibbonStatusBar"
+        Me.RibbonStatusBar.Ribbon = Me.rcAdr
+        Me.RibbonStatusBar.Size = New System.Drawing.Size(750, 24)
+        '
+        'pmExport
+        '
+        Me.pmExport.MenuDrawMode = DevExpress.XtraBars.MenuDrawMode.LargeImagesText
+        Me.pmExport.Name = "pmExport"
+        '
+        'gcForm
+        '
+        Me.gcForm.Controls.Add(Me.gcKopf2)
+        Me.gcForm.Controls.Add(Me.gcKopf1)
+        Me.gcForm.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gcForm.Location = New System.Drawing.Point(0, 158)
+        Me.gcForm.Name = "gcForm"
+        Me.gcForm.ShowCaption = False
+        Me.gcForm.Size = New System.Drawing.Size(750, 668)
+        Me.gcForm.TabIndex = 11
+        Me.gcForm.Text = "GroupControl1"
+        '
+        'gcKopf2
+        '
+        Me.gcKopf2.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcKopf2.Controls.Add(Me.uchRestMengeEinheit)
+        Me.gcKopf2.Controls.Add(Me.ucnRestmenge)
+        Me.gcKopf2.Controls.Add(Me.teDatumBis)
+        Me.gcKopf2.Controls.Add(Me.teDatumVon)
+        Me.gcKopf2.Controls.Add(Me.uchAbholadresse)
+        Me.gcKopf2.Controls.Add(Me.uchFahrer)
+        Me.gcKopf2.Controls.Add(Me.uchAdrErsteller)
+        Me.gcKopf2.Controls.Add(Me.uchFrachtZahler)
+        Me.gcKopf2.Controls.Add(Me.uchAbfOrt)
+        Me.gcKopf2.Controls.Add(Me.uchGKL)
+        Me.gcKopf2.Controls.Add(Me.uchHolzsorte)
+        Me.gcKopf2.Controls.Add(Me.uchLogistikoordinator)
+        Me.gcKopf2.Controls.Add(Me.ucnMenge)
+        Me.gcKopf2.Controls.Add(Me.uccVorfracht)
+        Me.gcKopf2.Controls.Add(Me.uchHolzart)
+        Me.gcKopf2.Controls.Add(Me.uchME)
+        Me.gcKopf2.Controls.Add(Me.uctTransportmittelNr)
+        Me.gcKopf2.Controls.Add(Me.ucrBemerkung)
+        Me.gcKopf2.Controls.Add(Me.uccImmerBefahrbar)
+        Me.gcKopf2.Controls.Add(Me.uctGeoLat)
+        Me.gcKopf2.Controls.Add(Me.ucdAbfuhrBis)
+        Me.gcKopf2.Controls.Add(Me.uctGeoLong)
+        Me.gcKopf2.Controls.Add(Me.uctGeoPositionLong)
+        Me.gcKopf2.Controls.Add(Me.ucdAbfuhrVon)
+        Me.gcKopf2.Controls.Add(Me.uctGeoPositionLat)
+        Me.gcKopf2.Controls.Add(Me.uchTransportmittel)
+        Me.gcKopf2.Controls.Add(Me.uchLieferadresse)
+        Me.gcKopf2.Controls.Add(Me.uchSublieferant)
+        Me.gcKopf2.Controls.Add(Me.uchLogistikansprechpartner)
+        Me.gcKopf2.Controls.Add(Me.uchTransporteur)
+        Me.gcKopf2.Controls.Add(Me.uchLieferant)
+        Me.gcKopf2.Controls.Add(Me.uchEinkaufer)
+        Me.gcKopf2.Controls.Add(Me.uchKunde)
+        Me.gcKopf2.Location = New System.Drawing.Point(5, 220)
+        Me.gcKopf2.Name = "gcKopf2"
+        Me.gcKopf2.ShowCaption = False
+        Me.gcKopf2.Size = New System.Drawing.Size(740, 441)
+        Me.gcKopf2.TabIndex = 2
+        '
+        'teDatumBis
+        '
+        Me.teDatumBis.EditValue = New Date(CType(0, Long))
+        Me.teDatumBis.Location = New System.Drawing.Point(550, 25)
+        Me.teDatumBis.Name = "teDatumBis"
+        Me.teDatumBis.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+        Me.teDatumBis.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, "", -1, True, False, False, EditorButtonImageOptions1, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject1, SerializableAppearanceObject2, SerializableAppearanceObject3, SerializableAppearanceObject4, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.Default)})
+        Me.teDatumBis.Properties.DisplayFormat.FormatString = "HH:mm"
+        Me.teDatumBis.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.teDatumBis.Properties.EditFormat.FormatString = "HH:mm"
+        Me.teDatumBis.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.teDatumBis.Properties.MaskSettings.Set("mask", "HH:mm")
+        Me.teDatumBis.Size = New System.Drawing.Size(55, 20)
+        Me.teDatumBis.TabIndex = 73
+        '
+        'teDatumVon
+        '
+        Me.teDatumVon.EditValue = New Date(CType(0, Long))
+        Me.teDatumVon.Location = New System.Drawing.Point(550, 5)
+        Me.teDatumVon.Name = "teDatumVon"
+        Me.teDatumVon.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+        Me.teDatumVon.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, "", -1, True, False, False, EditorButtonImageOptions2, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject5, SerializableAppearanceObject6, SerializableAppearanceObject7, SerializableAppearanceObject8, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.Default)})
+        Me.teDatumVon.Properties.DisplayFormat.FormatString = "HH:mm"
+        Me.teDatumVon.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.teDatumVon.Properties.EditFormat.FormatString = "HH:mm"
+        Me.teDatumVon.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        Me.teDatumVon.Properties.MaskSettings.Set("mask", "HH:mm")
+        Me.teDatumVon.Size = New System.Drawing.Size(55, 20)
+        Me.teDatumVon.TabIndex = 72
+        '
+        'uchAbholadresse
+        '
+        Me.uchAbholadresse.Location = New System.Drawing.Point(5, 145)
+        Me.uchAbholadresse.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchAbholadresse.Name = "uchAbholadresse"
+        Me.uchAbholadresse.Size = New System.Drawing.Size(340, 20)
+        Me.uchAbholadresse.TabIndex = 7
+        Me.uchAbholadresse.ValueCaption = "Abholadresse$"
+        Me.uchAbholadresse.valueDataTableSQL = Nothing
+        Me.uchAbholadresse.ValueModel = Nothing
+        '
+        'uchFahrer
+        '
+        Me.uchFahrer.Location = New System.Drawing.Point(5, 125)
+        Me.uchFahrer.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchFahrer.Name = "uchFahrer"
+        Me.uchFahrer.Size = New System.Drawing.Size(340, 20)
+        Me.uchFahrer.TabIndex = 6
+        Me.uchFahrer.ValueCaption = "Fahrer$"
+        Me.uchFahrer.valueDataTableSQL = Nothing
+        Me.uchFahrer.ValueModel = Nothing
+        '
+        'uchAdrErsteller
+        '
+        Me.uchAdrErsteller.Location = New System.Drawing.Point(5, 85)
+        Me.uchAdrErsteller.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchAdrErsteller.Name = "uchAdrErsteller"
+        Me.uchAdrErsteller.Size = New System.Drawing.Size(340, 20)
+        Me.uchAdrErsteller.TabIndex = 4
+        Me.uchAdrErsteller.ValueCaption = "Ersteller$"
+        Me.uchAdrErsteller.valueDataTableSQL = Nothing
+        Me.uchAdrErsteller.ValueModel = Nothing
+        '
+        'uchFrachtZahler
+        '
+        Me.uchFrachtZahler.Location = New System.Drawing.Point(5, 205)
+        Me.uchFrachtZahler.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchFrachtZahler.Name = "uchFrachtZahler"
+        Me.uchFrachtZahler.Size = New System.Drawing.Size(340, 20)
+        Me.uchFrachtZahler.TabIndex = 10
+        Me.uchFrachtZahler.ValueCaption = "Fracht-Zahler$"
+        Me.uchFrachtZahler.valueDataTableSQL = Nothing
+        Me.uchFrachtZahler.ValueModel = Nothing
+        '
+        'uchAbfOrt
+        '
+        Me.uchAbfOrt.Location = New System.Drawing.Point(5, 225)
+        Me.uchAbfOrt.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchAbfOrt.Name = "uchAbfOrt"
+        Me.uchAbfOrt.Size = New System.Drawing.Size(340, 20)
+        Me.uchAbfOrt.TabIndex = 11
+        Me.uchAbfOrt.ValueCaption = "Abfr. Ort$"
+        Me.uchAbfOrt.valueDataTableSQL = Nothing
+        Me.uchAbfOrt.ValueModel = Nothing
+        Me.uchAbfOrt.ValueSizeLong = True
+        '
+        'uchGKL
+        '
+        Me.uchGKL.Location = New System.Drawing.Point(360, 105)
+        Me.uchGKL.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchGKL.Name = "uchGKL"
+        Me.uchGKL.Size = New System.Drawing.Size(340, 20)
+        Me.uchGKL.TabIndex = 20
+        Me.uchGKL.ValueCaption = "Qualität$"
+        Me.uchGKL.valueDataTableSQL = Nothing
+        Me.uchGKL.ValueModel = Nothing
+        '
+        'uchHolzsorte
+        '
+        Me.uchHolzsorte.Location = New System.Drawing.Point(360, 125)
+        Me.uchHolzsorte.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchHolzsorte.Name = "uchHolzsorte"
+        Me.uchHolzsorte.Size = New System.Drawing.Size(340, 20)
+        Me.uchHolzsorte.TabIndex = 21
+        Me.uchHolzsorte.ValueCaption = "Holzsorte$"
+        Me.uchHolzsorte.valueDataTableSQL = Nothing
+        Me.uchHolzsorte.ValueModel = Nothing
+        '
+        'uchLogistikoordinator
+        '
+        Me.uchLogistikoordinator.Location = New System.Drawing.Point(5, 165)
+        Me.uchLogistikoordinator.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLogistikoordinator.Name = "uchLogistikoordinator"
+        Me.uchLogistikoordinator.Size = New System.Drawing.Size(340, 20)
+        Me.uchLogistikoordinator.TabIndex = 8
+        Me.uchLogistikoordinator.ValueCaption = "Logistikoordinator$"
+        Me.uchLogistikoordinator.valueDataTableSQL = Nothing
+        Me.uchLogistikoordinator.ValueModel = Nothing
+        Me.uchLogistikoordinator.ValueRequired = True
+        '
+        'ucnMenge
+        '
+        Me.ucnMenge.Location = New System.Drawing.Point(360, 185)
+        Me.ucnMenge.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnMenge.Name = "ucnMenge"
+        Me.ucnMenge.Size = New System.Drawing.Size(170, 20)
+        Me.ucnMenge.TabIndex = 24
+        Me.ucnMenge.ValueCaption = "Menge$"
+        Me.ucnMenge.ValueDecimal = 2
+        Me.ucnMenge.ValueLongVisible = False
+        Me.ucnMenge.ValueRequired = True
+        Me.ucnMenge.ValueSize = 7
+        '
+        'uccVorfracht
+        '
+        Me.uccVorfracht.Location = New System.Drawing.Point(360, 165)
+        Me.uccVorfracht.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccVorfracht.Name = "uccVorfracht"
+        Me.uccVorfracht.Size = New System.Drawing.Size(170, 20)
+        Me.uccVorfracht.TabIndex = 23
+        Me.uccVorfracht.ValueCaption = "Vorfracht$"
+        Me.uccVorfracht.ValueLongVisible = False
+        '
+        'uchHolzart
+        '
+        Me.uchHolzart.Location = New System.Drawing.Point(360, 145)
+        Me.uchHolzart.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchHolzart.Name = "uchHolzart"
+        Me.uchHolzart.Size = New System.Drawing.Size(340, 20)
+        Me.uchHolzart.TabIndex = 22
+        Me.uchHolzart.ValueCaption = "Holzart$"
+        Me.uchHolzart.valueDataTableSQL = Nothing
+        Me.uchHolzart.ValueModel = Nothing
+        '
+        'uchME
+        '
+        Me.uchME.Location = New System.Drawing.Point(360, 205)
+        Me.uchME.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchME.Name = "uchME"
+        Me.uchME.Size = New System.Drawing.Size(170, 20)
+        Me.uchME.TabIndex = 25
+        Me.uchME.ValueCaption = "Einheit$"
+        Me.uchME.valueDataTableSQL = Nothing
+        Me.uchME.ValueLongVisible = False
+        Me.uchME.ValueModel = Nothing
+        Me.uchME.ValueRequired = True
+        '
+        'uctTransportmittelNr
+        '
+        Me.uctTransportmittelNr.Location = New System.Drawing.Point(360, 85)
+        Me.uctTransportmittelNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctTransportmittelNr.Name = "uctTransportmittelNr"
+        Me.uctTransportmittelNr.Size = New System.Drawing.Size(335, 20)
+        Me.uctTransportmittelNr.TabIndex = 19
+        Me.uctTransportmittelNr.ValueCaption = "Transportmittel-Nr.$"
+        Me.uctTransportmittelNr.ValueLongVisible = False
+        Me.uctTransportmittelNr.ValueMaxLenght = 50
+        Me.uctTransportmittelNr.ValueSizeLong = True
+        '
+        'ucrBemerkung
+        '
+        Me.ucrBemerkung.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ucrBemerkung.Location = New System.Drawing.Point(5, 310)
+        Me.ucrBemerkung.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucrBemerkung.Name = "ucrBemerkung"
+        Me.ucrBemerkung.Size = New System.Drawing.Size(729, 127)
+        Me.ucrBemerkung.TabIndex = 26
+        Me.ucrBemerkung.ValueCaption = "Bemerkung$"
+        Me.ucrBemerkung.ValueMaxLenght = 200
+        '
+        'uccImmerBefahrbar
+        '
+        Me.uccImmerBefahrbar.Location = New System.Drawing.Point(360, 45)
+        Me.uccImmerBefahrbar.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccImmerBefahrbar.Name = "uccImmerBefahrbar"
+        Me.uccImmerBefahrbar.Size = New System.Drawing.Size(170, 20)
+        Me.uccImmerBefahrbar.TabIndex = 17
+        Me.uccImmerBefahrbar.ValueCaption = "Immer befahrbar$"
+        Me.uccImmerBefahrbar.ValueLongVisible = False
+        '
+        'uctGeoLat
+        '
+        Me.uctGeoLat.Location = New System.Drawing.Point(185, 245)
+        Me.uctGeoLat.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGeoLat.Name = "uctGeoLat"
+        Me.uctGeoLat.Size = New System.Drawing.Size(70, 20)
+        Me.uctGeoLat.TabIndex = 32
+        Me.uctGeoLat.TabStop = False
+        Me.uctGeoLat.ValueCaption = ""
+        Me.uctGeoLat.ValueCaptionVisible = False
+        Me.uctGeoLat.ValueLock = True
+        Me.uctGeoLat.ValueLongVisible = False
+        Me.uctGeoLat.ValueMaxLenght = 2147483647
+        Me.uctGeoLat.ValueWidth = 70
+        '
+        'ucdAbfuhrBis
+        '
+        Me.ucdAbfuhrBis.Location = New System.Drawing.Point(360, 25)
+        Me.ucdAbfuhrBis.Name = "ucdAbfuhrBis"
+        Me.ucdAbfuhrBis.Size = New System.Drawing.Size(170, 20)
+        Me.ucdAbfuhrBis.TabIndex = 16
+        Me.ucdAbfuhrBis.Value = ""
+        Me.ucdAbfuhrBis.ValueCaption = "Abfuhr Bis$"
+        Me.ucdAbfuhrBis.ValueLongVisible = False
+        Me.ucdAbfuhrBis.ValueRequired = True
+        '
+        'uctGeoLong
+        '
+        Me.uctGeoLong.Location = New System.Drawing.Point(185, 245)
+        Me.uctGeoLong.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGeoLong.Name = "uctGeoLong"
+        Me.uctGeoLong.Size = New System.Drawing.Size(70, 40)
+        Me.uctGeoLong.TabIndex = 33
+        Me.uctGeoLong.TabStop = False
+        Me.uctGeoLong.ValueCaption = ""
+        Me.uctGeoLong.ValueCaptionOnTop = True
+        Me.uctGeoLong.ValueLock = True
+        Me.uctGeoLong.ValueLongVisible = False
+        Me.uctGeoLong.ValueMaxLenght = 2147483647
+        Me.uctGeoLong.ValueWidth = 70
+        '
+        'uctGeoPositionLong
+        '
+        Me.uctGeoPositionLong.Location = New System.Drawing.Point(5, 265)
+        Me.uctGeoPositionLong.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGeoPositionLong.Name = "uctGeoPositionLong"
+        Me.uctGeoPositionLong.Size = New System.Drawing.Size(340, 20)
+        Me.uctGeoPositionLong.TabIndex = 13
+        Me.uctGeoPositionLong.ValueCaption = "Abfr.Ort-Longit(WGS-84)$"
+        Me.uctGeoPositionLong.ValueMaxLenght = 2147483647
+        '
+        'ucdAbfuhrVon
+        '
+        Me.ucdAbfuhrVon.Location = New System.Drawing.Point(360, 5)
+        Me.ucdAbfuhrVon.Name = "ucdAbfuhrVon"
+        Me.ucdAbfuhrVon.Size = New System.Drawing.Size(170, 20)
+        Me.ucdAbfuhrVon.TabIndex = 15
+        Me.ucdAbfuhrVon.Value = ""
+        Me.ucdAbfuhrVon.ValueCaption = "Abfuhr Von$"
+        Me.ucdAbfuhrVon.ValueLongVisible = False
+        Me.ucdAbfuhrVon.ValueRequired = True
+        '
+        'uctGeoPositionLat
+        '
+        Me.uctGeoPositionLat.Location = New System.Drawing.Point(5, 245)
+        Me.uctGeoPositionLat.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctGeoPositionLat.Name = "uctGeoPositionLat"
+        Me.uctGeoPositionLat.Size = New System.Drawing.Size(340, 20)
+        Me.uctGeoPositionLat.TabIndex = 12
+        Me.uctGeoPositionLat.ValueCaption = "Abfr.Ort-Latit(WGS-84)$"
+        Me.uctGeoPositionLat.ValueMaxLenght = 2147483647
+        '
+        'uchTransportmittel
+        '
+        Me.uchTransportmittel.Location = New System.Drawing.Point(360, 65)
+        Me.uchTransportmittel.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchTransportmittel.Name = "uchTransportmittel"
+        Me.uchTransportmittel.Size = New System.Drawing.Size(170, 20)
+        Me.uchTransportmittel.TabIndex = 18
+        Me.uchTransportmittel.ValueCaption = "Transportmittel$"
+        Me.uchTransportmittel.valueDataTableSQL = Nothing
+        Me.uchTransportmittel.ValueLongVisible = False
+        Me.uchTransportmittel.ValueModel = Nothing
+        Me.uchTransportmittel.ValueRequired = True
+        '
+        'uchLieferadresse
+        '
+        Me.uchLieferadresse.Location = New System.Drawing.Point(5, 285)
+        Me.uchLieferadresse.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLieferadresse.Name = "uchLieferadresse"
+        Me.uchLieferadresse.Size = New System.Drawing.Size(340, 20)
+        Me.uchLieferadresse.TabIndex = 14
+        Me.uchLieferadresse.ValueCaption = "Lieferadresse$"
+        Me.uchLieferadresse.valueDataTableSQL = Nothing
+        Me.uchLieferadresse.ValueModel = Nothing
+        Me.uchLieferadresse.ValueRequired = True
+        '
+        'uchSublieferant
+        '
+        Me.uchSublieferant.Location = New System.Drawing.Point(5, 65)
+        Me.uchSublieferant.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchSublieferant.Name = "uchSublieferant"
+        Me.uchSublieferant.Size = New System.Drawing.Size(340, 20)
+        Me.uchSublieferant.TabIndex = 3
+        Me.uchSublieferant.ValueCaption = "Sublieferant$"
+        Me.uchSublieferant.valueDataTableSQL = Nothing
+        Me.uchSublieferant.ValueModel = Nothing
+        '
+        'uchLogistikansprechpartner
+        '
+        Me.uchLogistikansprechpartner.Location = New System.Drawing.Point(5, 185)
+        Me.uchLogistikansprechpartner.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLogistikansprechpartner.Name = "uchLogistikansprechpartner"
+        Me.uchLogistikansprechpartner.Size = New System.Drawing.Size(340, 20)
+        Me.uchLogistikansprechpartner.TabIndex = 9
+        Me.uchLogistikansprechpartner.ValueCaption = "Logistikansprechpartner$"
+        Me.uchLogistikansprechpartner.valueDataTableSQL = Nothing
+        Me.uchLogistikansprechpartner.ValueModel = Nothing
+        '
+        'uchTransporteur
+        '
+        Me.uchTransporteur.Location = New System.Drawing.Point(5, 105)
+        Me.uchTransporteur.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchTransporteur.Name = "uchTransporteur"
+        Me.uchTransporteur.Size = New System.Drawing.Size(340, 20)
+        Me.uchTransporteur.TabIndex = 5
+        Me.uchTransporteur.ValueCaption = "Transporteur$"
+        Me.uchTransporteur.valueDataTableSQL = Nothing
+        Me.uchTransporteur.ValueModel = Nothing
+        '
+        'uchLieferant
+        '
+        Me.uchLieferant.Location = New System.Drawing.Point(5, 45)
+        Me.uchLieferant.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLieferant.Name = "uchLieferant"
+        Me.uchLieferant.Size = New System.Drawing.Size(340, 20)
+        Me.uchLieferant.TabIndex = 2
+        Me.uchLieferant.ValueCaption = "Lieferant$"
+        Me.uchLieferant.valueDataTableSQL = Nothing
+        Me.uchLieferant.ValueModel = Nothing
+        Me.uchLieferant.ValueRequired = True
+        '
+        'uchEinkaufer
+        '
+        Me.uchEinkaufer.Location = New System.Drawing.Point(5, 25)
+        Me.uchEinkaufer.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchEinkaufer.Name = "uchEinkaufer"
+        Me.uchEinkaufer.Size = New System.Drawing.Size(340, 20)
+        Me.uchEinkaufer.TabIndex = 1
+        Me.uchEinkaufer.ValueCaption = "Einkäufer$"
+        Me.uchEinkaufer.valueDataTableSQL = Nothing
+        Me.uchEinkaufer.ValueModel = Nothing
+        '
+        'uchKunde
+        '
+        Me.uchKunde.Location = New System.Drawing.Point(5, 5)
+        Me.uchKunde.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchKunde.Name = "uchKunde"
+        Me.uchKunde.Size = New System.Drawing.Size(340, 20)
+        Me.uchKunde.TabIndex = 0
+        Me.uchKunde.ValueCaption = "Kunde$"
+        Me.uchKunde.valueDataTableSQL = Nothing
+        Me.uchKunde.ValueModel = Nothing
+        Me.uchKunde.ValueRequired = True
+        '
+        'gcKopf1
+        '
+        Me.gcKopf1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Top) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcKopf1.Controls.Add(Me.uchJALVEVIAKonfig)
+        Me.gcKopf1.Controls.Add(Me.uctLieferantenProjekt)
+        Me.gcKopf1.Controls.Add(Me.uctTransportbedarf)
+        Me.gcKopf1.Controls.Add(Me.uctBeschrankungen)
+        Me.gcKopf1.Controls.Add(Me.uctAuftragNr)
+        Me.gcKopf1.Controls.Add(Me.uchAuftrag)
+        Me.gcKopf1.Controls.Add(Me.uctVertragTranspNr)
+        Me.gcKopf1.Controls.Add(Me.uchVertragTransport)
+        Me.gcKopf1.Controls.Add(Me.uctVertragKVNr)
+        Me.gcKopf1.Controls.Add(Me.uctVertragKundeNr)
+        Me.gcKopf1.Controls.Add(Me.uchVertragKunde)
+        Me.gcKopf1.Controls.Add(Me.uchACLOrg)
+        Me.gcKopf1.Controls.Add(Me.uchBereitsmeldungNr)
+        Me.gcKopf1.Controls.Add(Me.uchVertragKV)
+        Me.gcKopf1.Controls.Add(Me.uctTANrExt)
+        Me.gcKopf1.Location = New System.Drawing.Point(5, 5)
+        Me.gcKopf1.Name = "gcKopf1"
+        Me.gcKopf1.ShowCaption = False
+        Me.gcKopf1.Size = New System.Drawing.Size(740, 210)
+        Me.gcKopf1.TabIndex = 1
+        '
+        'uchJALVEVIAKonfig
+        '
+        Me.uchJALVEVIAKonfig.Location = New System.Drawing.Point(360, 85)
+        Me.uchJALVEVIAKonfig.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchJALVEVIAKonfig.Name = "uchJALVEVIAKonfig"
+        Me.uchJALVEVIAKonfig.Size = New System.Drawing.Size(340, 20)
+        Me.uchJALVEVIAKonfig.TabIndex = 14
+        Me.uchJALVEVIAKonfig.ValueCaption = "Konfiguration$"
+        Me.uchJALVEVIAKonfig.valueDataTableSQL = Nothing
+        Me.uchJALVEVIAKonfig.ValueModel = Nothing
+        Me.uchJALVEVIAKonfig.ValueSizeLong = True
+        '
+        'uctLieferantenProjekt
+        '
+        Me.uctLieferantenProjekt.Location = New System.Drawing.Point(360, 45)
+        Me.uctLieferantenProjekt.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctLieferantenProjekt.Name = "uctLieferantenProjekt"
+        Me.uctLieferantenProjekt.Size = New System.Drawing.Size(335, 20)
+        Me.uctLieferantenProjekt.TabIndex = 12
+        Me.uctLieferantenProjekt.ValueCaption = "Lieferanten Projekt$"
+        Me.uctLieferantenProjekt.ValueLongVisible = False
+        Me.uctLieferantenProjekt.ValueMaxLenght = 50
+        Me.uctLieferantenProjekt.ValueSizeLong = True
+        '
+        'uctTransportbedarf
+        '
+        Me.uctTransportbedarf.Location = New System.Drawing.Point(360, 25)
+        Me.uctTransportbedarf.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctTransportbedarf.Name = "uctTransportbedarf"
+        Me.uctTransportbedarf.Size = New System.Drawing.Size(335, 20)
+        Me.uctTransportbedarf.TabIndex = 11
+        Me.uctTransportbedarf.ValueCaption = "Transportbedarf$"
+        Me.uctTransportbedarf.ValueLongVisible = False
+        Me.uctTransportbedarf.ValueMaxLenght = 50
+        Me.uctTransportbedarf.ValueSizeLong = True
+        '
+        'uctBeschrankungen
+        '
+        Me.uctBeschrankungen.Location = New System.Drawing.Point(360, 5)
+        Me.uctBeschrankungen.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctBeschrankungen.Name = "uctBeschrankungen"
+        Me.uctBeschrankungen.Size = New System.Drawing.Size(335, 20)
+        Me.uctBeschrankungen.TabIndex = 10
+        Me.uctBeschrankungen.ValueCaption = "Beschränkungen$"
+        Me.uctBeschrankungen.ValueLongVisible = False
+        Me.uctBeschrankungen.ValueMaxLenght = 50
+        Me.uctBeschrankungen.ValueSizeLong = True
+        '
+        'uctAuftragNr
+        '
+        Me.uctAuftragNr.Location = New System.Drawing.Point(10, 185)
+        Me.uctAuftragNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctAuftragNr.Name = "uctAuftragNr"
+        Me.uctAuftragNr.Size = New System.Drawing.Size(335, 20)
+        Me.uctAuftragNr.TabIndex = 9
+        Me.uctAuftragNr.ValueCaption = "Auftrag Bezeichnung$"
+        Me.uctAuftragNr.ValueLongVisible = False
+        Me.uctAuftragNr.ValueMaxLenght = 50
+        Me.uctAuftragNr.ValueSizeLong = True
+        '
+        'uchAuftrag
+        '
+        Me.uchAuftrag.Location = New System.Drawing.Point(10, 165)
+        Me.uchAuftrag.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchAuftrag.Name = "uchAuftrag"
+        Me.uchAuftrag.Size = New System.Drawing.Size(340, 20)
+        Me.uchAuftrag.TabIndex = 8
+        Me.uchAuftrag.ValueCaption = "Auftrag$"
+        Me.uchAuftrag.valueDataTableSQL = Nothing
+        Me.uchAuftrag.ValueModel = Nothing
+        '
+        'uctVertragTranspNr
+        '
+        Me.uctVertragTranspNr.Location = New System.Drawing.Point(10, 145)
+        Me.uctVertragTranspNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctVertragTranspNr.Name = "uctVertragTranspNr"
+        Me.uctVertragTranspNr.Size = New System.Drawing.Size(335, 20)
+        Me.uctVertragTranspNr.TabIndex = 7
+        Me.uctVertragTranspNr.ValueCaption = "Transport Bezeichnung$"
+        Me.uctVertragTranspNr.ValueLongVisible = False
+        Me.uctVertragTranspNr.ValueMaxLenght = 50
+        Me.uctVertragTranspNr.ValueSizeLong = True
+        '
+        'uchVertragTransport
+        '
+        Me.uchVertragTransport.Location = New System.Drawing.Point(10, 125)
+        Me.uchVertragTransport.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchVertragTransport.Name = "uchVertragTransport"
+        Me.uchVertragTransport.Size = New System.Drawing.Size(340, 20)
+        Me.uchVertragTransport.TabIndex = 6
+        Me.uchVertragTransport.ValueCaption = "Transport Vertrag$"
+        Me.uchVertragTransport.valueDataTableSQL = Nothing
+        Me.uchVertragTransport.ValueModel = Nothing
+        Me.uchVertragTransport.ValueSizeLong = True
+        '
+        'uctVertragKVNr
+        '
+        Me.uctVertragKVNr.Location = New System.Drawing.Point(10, 65)
+        Me.uctVertragKVNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctVertragKVNr.Name = "uctVertragKVNr"
+        Me.uctVertragKVNr.Size = New System.Drawing.Size(335, 20)
+        Me.uctVertragKVNr.TabIndex = 3
+        Me.uctVertragKVNr.ValueCaption = "KV Bezeichnung$"
+        Me.uctVertragKVNr.ValueLongVisible = False
+        Me.uctVertragKVNr.ValueMaxLenght = 50
+        Me.uctVertragKVNr.ValueSizeLong = True
+        '
+        'uctVertragKundeNr
+        '
+        Me.uctVertragKundeNr.Location = New System.Drawing.Point(10, 105)
+        Me.uctVertragKundeNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctVertragKundeNr.Name = "uctVertragKundeNr"
+        Me.uctVertragKundeNr.Size = New System.Drawing.Size(335, 20)
+        Me.uctVertragKundeNr.TabIndex = 5
+        Me.uctVertragKundeNr.ValueCaption = "SB Bezeichnung"
+        Me.uctVertragKundeNr.ValueLongVisible = False
+        Me.uctVertragKundeNr.ValueMaxLenght = 50
+        Me.uctVertragKundeNr.ValueSizeLong = True
+        '
+        'uchVertragKunde
+        '
+        Me.uchVertragKunde.Location = New System.Drawing.Point(10, 85)
+        Me.uchVertragKunde.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchVertragKunde.Name = "uchVertragKunde"
+        Me.uchVertragKunde.Size = New System.Drawing.Size(340, 20)
+        Me.uchVertragKunde.TabIndex = 4
+        Me.uchVertragKunde.ValueCaption = "SB-Nr.$"
+        Me.uchVertragKunde.valueDataTableSQL = Nothing
+        Me.uchVertragKunde.ValueModel = Nothing
+        Me.uchVertragKunde.ValueSizeLong = True
+        '
+        'uchACLOrg
+        '
+        Me.uchACLOrg.Location = New System.Drawing.Point(360, 65)
+        Me.uchACLOrg.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchACLOrg.Name = "uchACLOrg"
+        Me.uchACLOrg.Size = New System.Drawing.Size(340, 20)
+        Me.uchACLOrg.TabIndex = 16
+        Me.uchACLOrg.ValueCaption = "Org. Einheit$"
+        Me.uchACLOrg.valueDataTableSQL = Nothing
+        Me.uchACLOrg.ValueModel = Nothing
+        Me.uchACLOrg.ValueRequired = True
+        '
+        'uchBereitsmeldungNr
+        '
+        Me.uchBereitsmeldungNr.Location = New System.Drawing.Point(10, 5)
+        Me.uchBereitsmeldungNr.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchBereitsmeldungNr.Name = "uchBereitsmeldungNr"
+        Me.uchBereitsmeldungNr.Size = New System.Drawing.Size(335, 20)
+        Me.uchBereitsmeldungNr.TabIndex = 0
+        Me.uchBereitsmeldungNr.ValueCaption = "Bereitstellung-Nr.$"
+        Me.uchBereitsmeldungNr.valueDataTableSQL = Nothing
+        Me.uchBereitsmeldungNr.ValueLongVisible = False
+        Me.uchBereitsmeldungNr.ValueModel = Nothing
+        Me.uchBereitsmeldungNr.ValueSizeLong = True
+        '
+        'uchVertragKV
+        '
+        Me.uchVertragKV.Location = New System.Drawing.Point(10, 45)
+        Me.uchVertragKV.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchVertragKV.Name = "uchVertragKV"
+        Me.uchVertragKV.Size = New System.Drawing.Size(340, 20)
+        Me.uchVertragKV.TabIndex = 2
+        Me.uchVertragKV.ValueCaption = "KV-Nr.$"
+        Me.uchVertragKV.valueDataTableSQL = Nothing
+        Me.uchVertragKV.ValueModel = Nothing
+        '
+        'uctTANrExt
+        '
+        Me.uctTANrExt.Location = New System.Drawing.Point(10, 25)
+        Me.uctTANrExt.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctTANrExt.Name = "uctTANrExt"
+        Me.uctTANrExt.Size = New System.Drawing.Size(335, 20)
+        Me.uctTANrExt.TabIndex = 1
+        Me.uctTANrExt.ValueCaption = "TA-Nr. extern$"
+        Me.uctTANrExt.ValueLongVisible = False
+        Me.uctTANrExt.ValueMaxLenght = 200
+        Me.uctTANrExt.ValueSizeLong = True
+        '
+        'uchRestMengeEinheit
+        '
+        Me.uchRestMengeEinheit.Location = New System.Drawing.Point(360, 245)
+        Me.uchRestMengeEinheit.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchRestMengeEinheit.Name = "uchRestMengeEinheit"
+        Me.uchRestMengeEinheit.Size = New System.Drawing.Size(170, 20)
+        Me.uchRestMengeEinheit.TabIndex = 27
+        Me.uchRestMengeEinheit.ValueCaption = "Restmenge Einheit$"
+        Me.uchRestMengeEinheit.valueDataTableSQL = Nothing
+        Me.uchRestMengeEinheit.ValueLongVisible = False
+        Me.uchRestMengeEinheit.ValueModel = Nothing
+        '
+        'ucnRestmenge
+        '
+        Me.ucnRestmenge.Location = New System.Drawing.Point(360, 225)
+        Me.ucnRestmenge.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnRestmenge.Name = "ucnRestmenge"
+        Me.ucnRestmenge.Size = New System.Drawing.Size(170, 20)
+        Me.ucnRestmenge.TabIndex = 26
+        Me.ucnRestmenge.ValueCaption = "Restmenge$"
+        Me.ucnRestmenge.ValueDecimal = 3
+        Me.ucnRestmenge.ValueLongVisible = False
+        Me.ucnRestmenge.ValueSize = 15
+        '
+        'F_BRIRIVO_TA_Anderung
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(750, 850)
+        Me.Controls.Add(Me.gcForm)
+        Me.Controls.Add(Me.RibbonStatusBar)
+        Me.Controls.Add(Me.rcAdr)
+        Me.IconOptions.Icon = CType(resources.GetObject("F_BRIRIVO_TA_Anderung.IconOptions.Icon"), System.Drawing.Icon)
+        Me.MinimizeBox = False
+        Me.MinimumSize = New System.Drawing.Size(750, 710)
+        Me.Name = "F_BRIRIVO_TA_Anderung"
+        Me.Ribbon = Me.rcAdr
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.StatusBar = Me.RibbonStatusBar
+        Me.Text = "Ta Anderung$"
+        CType(Me.rcAdr, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.badcHABAnderungDx, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pmExport, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcForm, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcForm.ResumeLayout(False)
+        CType(Me.gcKopf2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcKopf2.ResumeLayout(False)
+        CType(Me.teDatumBis.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.teDatumVon.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcKopf1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcKopf1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

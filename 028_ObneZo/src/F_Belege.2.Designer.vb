@@ -1,0 +1,50 @@
+Partial Class F_Belege
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcBelege As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcData As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents xtcMain As JalviVia.MyTabControl
+    Friend WithEvents xtpBeleg As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcBelegArt As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcBeleg As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdBuchungsDatum As ObraBex.MidetorDateEdit
+    Friend WithEvents uctNummer As ObraBex.MidetorTextEdit
+    Friend WithEvents xtpKLR As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcZahlung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcBelegArt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tsBelegArt As DevExpress.XtraEditors.ToggleSwitch
+    Friend WithEvents uctZahlungsGrund As ObraBex.MidetorTextEdit
+    Friend WithEvents uchAdrZahlungsPartner As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchZahlart As ObraBex.MidetorHelpEdit
+    Friend WithEvents gcAnfrage As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcEurRechBetrag As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnRechnungsBetrag As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucdRechnungsDatum As ObraBex.MidetorDateEdit
+    Friend WithEvents uctRechnungNr As ObraBex.MidetorTextEdit
+    Friend WithEvents gcAllgemein As DevExpress.XtraEditors.GroupControl
+End Class

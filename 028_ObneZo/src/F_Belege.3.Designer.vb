@@ -1,0 +1,49 @@
+Partial Class F_Belege
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uchAuftrag_Kopf As ObraBex.WfpHelpEdit
+    Friend WithEvents uchMaschinenbuch As ObraBex.WfpHelpEdit
+    Friend WithEvents ucnMenge As ObraBex.WfpNumberEdit
+    Friend WithEvents gcBetriebswirtschaft As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchErlosArt As ObraBex.WfpHelpEdit
+    Friend WithEvents uchKostenTraeger As ObraBex.WfpHelpEdit
+    Friend WithEvents uchTaetigKeit As ObraBex.WfpHelpEdit
+    Friend WithEvents uchKostenArt As ObraBex.WfpHelpEdit
+    Friend WithEvents uchBetriebsNr As ObraBex.WfpHelpEdit
+    Friend WithEvents uchProjekt As ObraBex.WfpHelpEdit
+    Friend WithEvents uchErloesGruppe As ObraBex.WfpHelpEdit
+    Friend WithEvents gcKosten_Erlos As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcEurKosten As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcEurKostenAbrechnung As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnErlos As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnKostenArt As ObraBex.WfpNumberEdit
+    Friend WithEvents gcBelegKLR As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvBelegKLR As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ucrBemerkung As ObraBex.WfpRtfEdit
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcMainBeleg As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchWarenkatalog As ObraBex.WfpHelpEdit
+    Friend WithEvents ucrBemerkungKLR As ObraBex.WfpRtfEdit
+    Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents ucnMengeKosten As ObraBex.WfpNumberEdit
+    Friend WithEvents lcMengeErlos As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcMengeKosten As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnMengeErlos As ObraBex.WfpNumberEdit
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents uchObrinoMassnahme As ObraBex.WfpHelpEdit
+    Friend WithEvents bbiNeuUndKopie As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcAuftragFrei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnFreiNum3 As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnFreiNum2 As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnFreiNum1 As ObraBex.WfpNumberEdit
+    Friend WithEvents ucdFreiDatum3 As ObraBex.WfpDateEdit
+    Friend WithEvents ucdFreiDatum2 As ObraBex.WfpDateEdit
+    Friend WithEvents ucdFreiDatum1 As ObraBex.WfpDateEdit
+    Friend WithEvents uctFreiText3 As ObraBex.WfpTextEdit
+    Friend WithEvents uctFreiText2 As ObraBex.WfpTextEdit
+    Friend WithEvents uctFreiText1 As ObraBex.WfpTextEdit
+    Friend WithEvents uchRelTable3 As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable2 As ObraBex.WfpHelpEdit
+End Class

@@ -1,0 +1,57 @@
+Partial Class F_CIM
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcTA As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcData As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcKopf As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdAusstellungsdatum As ObraBex.ucDate
+    Friend WithEvents uchTransportmittel As ObraBex.ucHelp
+    Friend WithEvents uctTransportmittelNr As ObraBex.ucText
+    Friend WithEvents uchAnnahmescheinNr As ObraBex.ucHelp
+    Friend WithEvents uchBereitsmeldungNr As ObraBex.ucHelp
+    Friend WithEvents uctCIMNummer As ObraBex.ucText
+    Friend WithEvents ucrBemerkung As ObraBex.ucRTF
+    Friend WithEvents gcKopfFrei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText1 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum3 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1 As ObraBex.ucDate
+    Friend WithEvents uchRelTable3 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable2 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable1 As ObraBex.ucHelp
+    Friend WithEvents bbiBahnAdd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBahnDel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgBahn As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents xtcEVU As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpBahnInland As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBahnAusland As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBahnBinnen As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents ucCIM_Inland As ucCIM_EVU
+End Class

@@ -1,0 +1,63 @@
+Partial Class F_Einstellungen
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uctXSDSepaAbrechnung As ObraBex.ucText
+    Friend WithEvents uctXSDSepaRechnung As ObraBex.ucText
+    Friend WithEvents bbiCustomMap As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtpAnnahmeschein As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcAnnahmeschein As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchBririvoANHDefTemplate As ObraBex.ucHelp
+    Friend WithEvents lcAuftragVermCopyNull As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccAuftragVermCopyNull As ObraBex.ucCheckbox
+    Friend WithEvents gcMapOverview As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcMapSingle As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnMapMaxZoom As ObraBex.ucNumber
+    Friend WithEvents uchMapSingle As ObraBex.ucHelp
+    Friend WithEvents ucnMapZoom As ObraBex.ucNumber
+    Friend WithEvents uchMapOverview As ObraBex.ucHelp
+    Friend WithEvents gcFHPemail As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcJalveviaAbholAdr As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccAbholAdr_Sublieferant As ObraBex.ucCheckbox
+    Friend WithEvents uccAbholAdr_Lieferant As ObraBex.ucCheckbox
+    Friend WithEvents uccDisableHabImpCheck As ObraBex.ucCheckbox
+    Friend WithEvents gcDokRechnung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcDokBereitstellung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccDokBMInFilesystem As ObraBex.ucCheckbox
+    Friend WithEvents sbDokumenteBMExportieren As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ucPathDokBMInFilesystem As ObraBex.ucPathChooser
+    Friend WithEvents uccBereitsVerrechnetesHolz As ObraBex.ucCheckbox
+
+    Friend WithEvents gcJALVEVIAAutoDel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnJALVEVIAAutoDelTage As ObraBex.ucNumber
+    Friend WithEvents uccJALVEVIAAutoDel As ObraBex.ucCheckbox
+    Friend WithEvents gcGeoPolygon As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcGeoPolygonBorder As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcGeoPolygonBackground As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnGeoPolygonBorderWidth As ObraBex.ucNumber
+    Friend WithEvents ucnGeoPolygonBckgTransparent As ObraBex.ucNumber
+    Friend WithEvents ceGeoPolygonBorder As DevExpress.XtraEditors.ColorEdit
+    Friend WithEvents ceGeoPolygonBackground As DevExpress.XtraEditors.ColorEdit
+    Friend WithEvents gcGeoPolygonActive As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lclcGeoPolygonActBorder As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcGeoPolygonActBackground As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnGeoPolygonActBorderWidth As ObraBex.ucNumber
+    Friend WithEvents ucnGeoPolygonActBckgTransparent As ObraBex.ucNumber
+    Friend WithEvents ceGeoPolygonActBorder As DevExpress.XtraEditors.ColorEdit
+    Friend WithEvents ceGeoPolygonActBackground As DevExpress.XtraEditors.ColorEdit
+    Friend WithEvents uccFHPprotokol_Imap As ObraBex.ucCheckbox
+    Friend WithEvents uccFHPprotokol_POP As ObraBex.ucCheckbox
+    Friend WithEvents lcBMcheckDruck As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccBMcheckDruck As ObraBex.ucCheckbox
+    Friend WithEvents uchWgs84Format As ObraBex.ucHelp
+    Friend WithEvents uccAuftragsstammfilter As ObraBex.ucCheckbox
+    Friend WithEvents xtpAllgemein As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcAllgemein As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcADR_ACL As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccADRUniq As ObraBex.ucCheckbox
+    Friend WithEvents uccADRAcl As ObraBex.ucCheckbox
+    Friend WithEvents gcADR As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcPdfQuality As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccPdfQuality100 As ObraBex.ucCheckbox
+    Friend WithEvents uccPdfQuality75 As ObraBex.ucCheckbox
+    Friend WithEvents uccPdfQuality50 As ObraBex.ucCheckbox
+End Class

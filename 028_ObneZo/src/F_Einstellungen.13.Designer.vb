@@ -1,0 +1,62 @@
+Partial Class F_Einstellungen
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uccPdfQuality25 As ObraBex.ucCheckbox
+    Friend WithEvents uccPdfQuality10 As ObraBex.ucCheckbox
+
+    Friend WithEvents xtpVertrag As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcVertrag As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents tlpVertrag As TableLayoutPanel
+    Friend WithEvents gcFormatVertrag As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvFormatVertrag As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents uccRechAbschlagUnbegrenzt As ObraBex.ucCheckbox
+    Friend WithEvents lcAufragUpd As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccAufragUpd As ObraBex.ucCheckbox
+    Friend WithEvents uctMailtoErr As ObraBex.ucText
+    Friend WithEvents lcAutragNewHab As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccAutragNewHab As ObraBex.ucCheckbox
+    Friend WithEvents lcDBBeendenSpeichernFragen As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tsDBBeendenSpeichernFragen As DevExpress.XtraEditors.ToggleSwitch
+    Friend WithEvents lcLieferscheinVermCopyNull As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccLieferscheinVermCopyNull As ObraBex.ucCheckbox
+    Friend WithEvents gcMailFehlerProtokol As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcMailVersand As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcMailVersandDel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnMailVersandDelTage As ObraBex.ucNumber
+    Friend WithEvents uccMailVersandDel As ObraBex.ucCheckbox
+    Friend WithEvents gcMailVersandClient As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccMailVersandOutlook As ObraBex.ucCheckbox
+    Friend WithEvents uccMailVersandSmtp As ObraBex.ucCheckbox
+    Friend WithEvents uccIncotermMatrix As ObraBex.ucCheckbox
+    Friend WithEvents gcCustomSP As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvCustomSP As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView16 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents uccRechnungDruckGesspert As ObraBex.ucCheckbox
+    Friend WithEvents uccQuasatorImport As ObraBex.ucCheckbox
+    Friend WithEvents ucPathCimImport As ObraBex.ucPathChooser
+    Friend WithEvents xtcMail As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpEmailVersandmodul As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpEmailFehler As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcMailVersandSMTP As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents bbiEmailText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcGeoPoi As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchGeoPOIMarker As ObraBex.ucHelp
+    Friend WithEvents ucnGeoPOIToolTipSize As ObraBex.ucNumber
+    Friend WithEvents gcGeoPoiActive As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchGeoPOIActMarker As ObraBex.ucHelp
+    Friend WithEvents ucnGeoPOIActToolTipSize As ObraBex.ucNumber
+    Friend WithEvents gcLieferscheinAbgleich As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccLieferscheinFreigabeAbgleich As ObraBex.ucCheckbox
+    Friend WithEvents uccAktiv_SI_RE_03 As ObraBex.ucCheckbox
+    Friend WithEvents lcAktiv_SI_RE_03 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccLieferscheinVermCheckDeactive As ObraBex.ucCheckbox
+    Friend WithEvents ucEmailError As ucEmailSettings
+    Friend WithEvents ucEMailVersand As ucEmailSettings
+    Friend WithEvents ucEmailJALVEVIA As ucEmailSettings
+    Friend WithEvents uctPOP3HostJALVEVIA As ObraBex.ucText
+    Friend WithEvents uctPOP3PortJALVEVIA As ObraBex.ucText
+    Friend WithEvents gcPolterfotos As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccDokPolterFotoInFilesystem As ObraBex.ucCheckbox
+    Friend WithEvents sbDokumentePolterFotoExportieren As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ucPathPolterFotoInFilesystem As ObraBex.ucPathChooser
+End Class

@@ -1,0 +1,57 @@
+Partial Class F_Einstellungen
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents tlpLieferschein As TableLayoutPanel
+    Friend WithEvents gcFormatLieferschein As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvFormatLieferschein As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents uccCIMAbgleichAuto As ObraBex.ucCheckbox
+    Friend WithEvents gcJalveviaMailPost As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcJalveviaMailSend As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcJalveviaMailPostProtokol As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccFHPprotokol_GraphApi As ObraBex.ucCheckbox
+    Friend WithEvents gcPassword As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccPswSpecialCharact As ObraBex.ucCheckbox
+    Friend WithEvents uccPswDigits As ObraBex.ucCheckbox
+    Friend WithEvents uccPswUppercase As ObraBex.ucCheckbox
+    Friend WithEvents uccPswLowercase As ObraBex.ucCheckbox
+    Friend WithEvents ucnPswMinimumLength As ObraBex.ucNumber
+    Friend WithEvents ucnPswValidDays As ObraBex.ucNumber
+    Friend WithEvents uccPswCheck As ObraBex.ucCheckbox
+    Friend WithEvents uccLosAutoIns As ObraBex.ucCheckbox
+    Friend WithEvents xtpAppearance As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcAppearance As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucAppAussehen As ucAppAussehen
+    Friend WithEvents xtpStehend As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcStehend As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcSteh As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcStehImpKubCalc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccStehImpKubCalc As ObraBex.ucCheckbox
+    Friend WithEvents gcStehUnqName As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rgStehUnqName As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents uccHabBtnVisible_NhHolz As ObraBex.ucCheckbox
+    Friend WithEvents uccHabBtnVisible_Natural As ObraBex.ucCheckbox
+    Friend WithEvents gcLaengeRundungEinzel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rgLaengeRundungEinzel As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents gcSI_IE_01 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rgSI_IE_01 As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents gcHabUnqName As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rgHabUnqName As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents gcHabMengeRundungEinzel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents rgHabMengeRundungEinzel As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents uccFHPprotokol_EWS As ObraBex.ucCheckbox
+    Friend WithEvents lcPolterAutoIns As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccPolterAutoIns As ObraBex.ucCheckbox
+    Friend WithEvents bciPasswordDPAPI As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents uctBririvoBMPoiSymbol As ObraBex.ucText
+    Friend WithEvents uctADReVARTUrl As ObraBex.ucText
+    Friend WithEvents uccADReVART As ObraBex.ucCheckbox
+    Friend WithEvents lcRechPreisVertrag As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccRechPreisVertrag As ObraBex.ucCheckbox
+    Friend WithEvents gcVersandProfile As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnVersandProfileDel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnVersandProfileAdd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents uchMailVersandProfile As ObraBex.ucHelp
+    Friend WithEvents btnVersandProfileChange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lcVermittlungPreise As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uccVermittlungPreise As ObraBex.ucCheckbox
+End Class

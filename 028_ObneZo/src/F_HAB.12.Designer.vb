@@ -1,0 +1,51 @@
+Partial Class F_HAB
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uchHabart As ObraBex.ucHelp
+    Friend WithEvents pmModelle As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents xtpVermZuord As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcVermZuord As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvVermZuord As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents riteHabArt As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents lcZopfdurchmesserEinh As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcDmEinh As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcLaengeEinh As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucdLos As ObraBex.ucDate
+    Friend WithEvents lcTrocken As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bbiHoehen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uctErfassungsgruppe As ObraBex.ucText
+    Friend WithEvents uchGemarkung As ObraBex.ucHelp
+    Friend WithEvents sbPolterEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbLosEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bbiAusdruckEinfachHolz As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEmailHab As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiRepTemplate As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents xtpJALVEVIADaten As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtcJALVEVIADaten As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpJALVEVIA_ESTPRO_POS As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_ESTPRO_POS As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_ESTPRO_POS As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpJALVEVIA_SUPRO As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_SUPRO As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_SUPRO As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpJALVEVIA_KA As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_KA As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_KA As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpJALVEVIA_KKU As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_KKU As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_KKU As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpJALVEVIA_KLI As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_KLI As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_KLI As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpJALVEVIA_KFR As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcJALVEVIA_KFR As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvJALVEVIA_KFR As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents bbiCursorSteuerung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiFolgeFelder As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uchBetriebsNrHab As ObraBex.ucHelp
+    Friend WithEvents uchProjektHab As ObraBex.ucHelp
+    Friend WithEvents uchAuftrag_Kopf As ObraBex.ucHelp
+    Friend WithEvents gcHabWerkseingang As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnSchale_Netto As ObraBex.ucNumber
+End Class

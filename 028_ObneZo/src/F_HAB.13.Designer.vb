@@ -1,0 +1,49 @@
+Partial Class F_HAB
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents ucnSchale_Brutto As ObraBex.ucNumber
+    Friend WithEvents ucnLKW_Tara As ObraBex.ucNumber
+    Friend WithEvents ucnLKW_Brutto As ObraBex.ucNumber
+    Friend WithEvents bbiPreiskalkulation As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uctAbfOrtNameLos As ObraBex.ucText
+    Friend WithEvents bbiLosNeubildung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ucnDm As ObraBex.ucText
+    Friend WithEvents bbiAuftrag As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgAuftrag As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents uccFreiBit5Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit5Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1Hab As ObraBex.ucCheckbox
+    Friend WithEvents bbiLieferschein As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem3 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiVersandMailDruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiVersandMailDruckBckg As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgVersandmodul As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents uchKostentragerHab As ObraBex.ucHelp
+    Friend WithEvents uchErlossGruppeHab As ObraBex.ucHelp
+    Friend WithEvents xtpHabZert As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcHabZertVK As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabZertVK As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcHabZertEK As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabZertEK As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents bbiHabZertAdd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiHabZertDelete As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgZertifizierung As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiHabZertFill As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tsStammNr As DevExpress.XtraEditors.ToggleSwitch
+    Friend WithEvents bbiCIM As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bciAbgeschlossen As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents uchVertragLos As ObraBex.ucHelp
+    Friend WithEvents lcHabKopf As CustomLayoutControl
+    Friend WithEvents lcHabKopfRoot As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lcgHabKopf As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents ucHabKopf As ucControlsHabKopf
+    Friend WithEvents lciHabKopf As DevExpress.XtraLayout.LayoutControlItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class F_HAB
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents bbiEinzelstamm As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportMap As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiStartPoint As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEndPoint As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiShowRoute As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClerarRoute As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtcHAB As JalviVia.MyTabControl
+    Friend WithEvents bbiRechDefault As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgRechDefault As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents xtcKopfdaten As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtcLosdaten As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpLos As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpLosFrei As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcHABLos As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdDatumGesperrtLos As ObraBex.ucDate
+    Friend WithEvents uctGesperrtNameLos As ObraBex.ucText
+    Friend WithEvents uctFreigabeNameLos As ObraBex.ucText
+    Friend WithEvents ucdDatumFreigabeLos As ObraBex.ucDate
+    Friend WithEvents uctLosNr As ObraBex.ucText
+    Friend WithEvents uchObjektLos As ObraBex.ucHelp
+    Friend WithEvents uchProjektLos As ObraBex.ucHelp
+    Friend WithEvents uctLagerortLos As ObraBex.ucText
+    Friend WithEvents uchLieferartEkLos As ObraBex.ucHelp
+    Friend WithEvents uchAbfuhrLos As ObraBex.ucHelp
+    Friend WithEvents uchRueckeartLos As ObraBex.ucHelp
+    Friend WithEvents uchEinschlagsartLos As ObraBex.ucHelp
+    Friend WithEvents uchZugangsartLos As ObraBex.ucHelp
+    Friend WithEvents uchLieferartVkLos As ObraBex.ucHelp
+    Friend WithEvents uchWaldbesitzerLos As ObraBex.ucHelp
+    Friend WithEvents ucrBemerkungLos As ObraBex.ucRTF
+    Friend WithEvents gcLosFrei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnFreiNum5Los As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4Los As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum3Los As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2Los As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1Los As ObraBex.ucNumber
+    Friend WithEvents uctFreiText5Los As ObraBex.ucText
+    Friend WithEvents uctFreiText4Los As ObraBex.ucText
+    Friend WithEvents uctFreiText3Los As ObraBex.ucText
+    Friend WithEvents uctFreiText2Los As ObraBex.ucText
+    Friend WithEvents uctFreiText1Los As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5Los As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum4Los As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum3Los As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2Los As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1Los As ObraBex.ucDate
+    Friend WithEvents gcLosRel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchRelTable5Los As ObraBex.ucHelp
+End Class

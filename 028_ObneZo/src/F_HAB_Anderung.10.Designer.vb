@@ -1,0 +1,54 @@
+Partial Class F_HAB_Anderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uccFreiBit1 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit5Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1Los As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit5Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2Hab As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1Hab As ObraBex.ucCheckbox
+    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgKonfiguration As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiAnderungClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiVertagPreis As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtpPolterFree As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcPolterFree As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccFreiCheck3Polter As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiCheck2Polter As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiCheck1Polter As ObraBex.ucCheckbox
+    Friend WithEvents ucnFreiNum3Polter As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2Polter As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1Polter As ObraBex.ucNumber
+    Friend WithEvents uctFreiText3Polter As ObraBex.ucText
+    Friend WithEvents uctFreiText2Polter As ObraBex.ucText
+    Friend WithEvents uctFreiText1Polter As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum3Polter As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2Polter As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1Polter As ObraBex.ucDate
+    Friend WithEvents uchRelTable3Polter As ObraBex.ucHelp
+    Friend WithEvents uchRelTable2Polter As ObraBex.ucHelp
+    Friend WithEvents uchRelTable1Polter As ObraBex.ucHelp
+    Friend WithEvents uchLosKopf As ObraBex.ucText
+    Friend WithEvents uchPolter As ObraBex.ucText
+    Friend WithEvents uchRindenkennz As ObraBex.ucHelp
+    Friend WithEvents ucnRindeWert As ObraBex.ucNumber
+    Friend WithEvents ucnWasserGehalt As ObraBex.ucNumber
+    Friend WithEvents ucnTrocken As ObraBex.ucNumber
+    Friend WithEvents lcTrockenDivider As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcWasserGehaltPerc As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcTrocken As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnStk As ObraBex.ucNumber
+    Friend WithEvents ucnDm As ObraBex.ucNumber
+    Friend WithEvents cbeDM As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cbeRindeWert As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cbeLaenge As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lcRindeProzent As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tsRindeProzent As DevExpress.XtraEditors.ToggleSwitch
+    Friend WithEvents uchKostentrager As ObraBex.ucHelp
+End Class

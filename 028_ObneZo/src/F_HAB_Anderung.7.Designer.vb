@@ -1,0 +1,67 @@
+Partial Class F_HAB_Anderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcAdr As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcHABAnderungDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAuswahlFields As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschenAlles As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbfrageAnzeigen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSerienAnderung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarListItem1 As DevExpress.XtraBars.BarListItem
+    Friend WithEvents bsiInfo As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents xtcHAB As JalviVia.MyTabControl
+    Friend WithEvents xtpKopfdaten As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtcKopfdaten As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcHABKopf As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucrBemerkungIntern As ObraBex.ucRTF
+    Friend WithEvents ucdHab As ObraBex.ucDate
+    Friend WithEvents uchACL As ObraBex.ucHelp
+    Friend WithEvents ucdDU As ObraBex.ucDate
+    Friend WithEvents uctName As ObraBex.ucText
+    Friend WithEvents uchFWJ As ObraBex.ucHelp
+    Friend WithEvents gcHABKopfDef As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchObjekt As ObraBex.ucHelp
+    Friend WithEvents uchProjekt As ObraBex.ucHelp
+    Friend WithEvents uctLagerort As ObraBex.ucText
+    Friend WithEvents uchLieferartEk As ObraBex.ucHelp
+    Friend WithEvents uchAbfuhr As ObraBex.ucHelp
+    Friend WithEvents uchRueckeart As ObraBex.ucHelp
+    Friend WithEvents uchEinschlagsart As ObraBex.ucHelp
+    Friend WithEvents uchZugangsart As ObraBex.ucHelp
+    Friend WithEvents uchLieferartVk As ObraBex.ucHelp
+    Friend WithEvents uchWaldbesitzer As ObraBex.ucHelp
+    Friend WithEvents ucrBemerkung As ObraBex.ucRTF
+    Friend WithEvents xtpKopfFrei As DevExpress.XtraTab.XtraTabPage
+
+    Friend WithEvents gcHABKopfDef_Frei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnFreiNum5 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText5 As ObraBex.ucText
+    Friend WithEvents uctFreiText4 As ObraBex.ucText
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents uctFreiText1 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum4 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum3 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1 As ObraBex.ucDate
+    Friend WithEvents gcHABKopfDef_Rel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchRelTable5 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable4 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable3 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable2 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable1 As ObraBex.ucHelp
+    Friend WithEvents xtpVermZuord As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcVermZuord As DevExpress.XtraGrid.GridControl
+End Class

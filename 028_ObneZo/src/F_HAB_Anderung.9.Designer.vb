@@ -1,0 +1,54 @@
+Partial Class F_HAB_Anderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uchHolzsorte As ObraBex.ucHelp
+    Friend WithEvents uchHolzart As ObraBex.ucHelp
+    Friend WithEvents ucnStammNr As ObraBex.ucNumber
+    Friend WithEvents uchErfassungsart As ObraBex.ucHelp
+    Friend WithEvents xtpHabFrei As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcHabFrei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnFreiNum5Hab As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4Hab As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum3Hab As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2Hab As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1Hab As ObraBex.ucNumber
+    Friend WithEvents uctFreiText5Hab As ObraBex.ucText
+    Friend WithEvents uctFreiText4Hab As ObraBex.ucText
+    Friend WithEvents uctFreiText3Hab As ObraBex.ucText
+    Friend WithEvents uctFreiText2Hab As ObraBex.ucText
+    Friend WithEvents uctFreiText1Hab As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5Hab As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum4Hab As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum3Hab As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2Hab As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1Hab As ObraBex.ucDate
+    Friend WithEvents gcHabRel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchRelTable5Hab As ObraBex.ucHelp
+    Friend WithEvents uchRelTable4Hab As ObraBex.ucHelp
+    Friend WithEvents uchRelTable3Hab As ObraBex.ucHelp
+    Friend WithEvents uchRelTable2Hab As ObraBex.ucHelp
+    Friend WithEvents uchRelTable1Hab As ObraBex.ucHelp
+    Friend WithEvents bbiHIZ As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uchKalamitat As ObraBex.ucHelp
+    Friend WithEvents uchNA As ObraBex.ucHelp
+    Friend WithEvents uchQuasator As ObraBex.ucHelp
+    Friend WithEvents uctErfassungsgruppe As ObraBex.ucText
+    Friend WithEvents uchGemarkung As ObraBex.ucHelp
+    Friend WithEvents ucnLaenge As ObraBex.ucNumber
+    Friend WithEvents uchAuftrag_Kopf As ObraBex.ucHelp
+    Friend WithEvents uchBetriebsNrHab As ObraBex.ucHelp
+    Friend WithEvents uchProjektHab As ObraBex.ucHelp
+    Friend WithEvents uccHolzschutz As ObraBex.ucCheckbox
+    Friend WithEvents uchWegeZustand As ObraBex.ucHelp
+    Friend WithEvents uctAbfOrtName As ObraBex.ucText
+    Friend WithEvents uctAbfOrtNameLos As ObraBex.ucText
+    Friend WithEvents xtpHabVerm As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcDef_Stamm As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvDef_Stamm As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents riceKunde As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents riceVertrag As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents uccFreiBit5 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit4 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit3 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit2 As ObraBex.ucCheckbox
+End Class

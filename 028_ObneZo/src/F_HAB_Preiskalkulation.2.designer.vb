@@ -1,0 +1,49 @@
+Partial Class F_HAB_Preiskalkulation
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcHAB_Rech_Data As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcHAB_Rech_Data As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents gcHabdaten As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabdaten As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents xtcMain As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpListe As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpLos As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcLosdaten As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvLosdaten As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcEdit As DevExpress.XtraGrid.GridControl
+    Friend WithEvents RepositoryItemCalcEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents gcKopf As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvKopf As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents abgvEdit As DevExpress.XtraGrid.Views.BandedGrid.AdvBandedGridView
+    Friend WithEvents GridBand1 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents xtpStamm As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents btsiLange As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents bbiVertrag As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiKopiere As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSerienanderung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgPreiseingabe As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgPreise As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarCheckItem1 As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciRuck As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bciSchlag As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents beiFixBetrag As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents rpgDienstleistungWB As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgFixbetrag As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RepositoryItemMemoEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents RepositoryItemRichTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemRichTextEdit
+    Friend WithEvents RepositoryItemMemoEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+End Class

@@ -1,0 +1,49 @@
+Partial Class F_HtmlPreviewEdit
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcTabelle As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgKonfig As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rsbMitgliedsart As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcEditDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents scMain As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gcFields As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents bsiModell As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bciUnzulassig As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents gcSectionen As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcSectionGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvSections As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcFieldGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvField As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiSectionAdd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiColumns As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSQLPrufen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents xtcData As JalviVia.MyTabControl
+    Friend WithEvents xtpColumn As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpSQL As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcSQL As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents meSQLCommand As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents bbiTest As DevExpress.XtraBars.BarButtonItem
+End Class

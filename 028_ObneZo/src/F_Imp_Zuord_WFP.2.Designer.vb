@@ -1,0 +1,49 @@
+Partial Class F_Imp_Zuord_WFP
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcMain As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgKonfiguration As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents sbDelSTKL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddSTKL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcSTKL As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvSTKL As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelGKL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddGKL As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcGKL As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvGKL As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelHA As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddHA As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcHA As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHA As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelHS As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddHS As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcHS As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHS As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelRINDE As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddRINDE As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcRINDE As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvRINDE As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit7 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit7 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelKALAMITAET As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAddKALAMITAET As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcKALAMITAET As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvKALAMITAET As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents sbDelNA As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,56 @@
+Partial Class F_Lager_Kopf
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents badc As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents sbAdd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcLagerKopf As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdDatum As ObraBex.ucDate
+    Friend WithEvents uctLager As ObraBex.ucText
+    Friend WithEvents ucrBemerkung As ObraBex.ucRTF
+    Friend WithEvents sbDel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcReltable As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccFreiBit5 As ObraBex.ucCheckbox
+    Friend WithEvents uchRelTable5 As ObraBex.ucHelp
+    Friend WithEvents uccFreiBit4 As ObraBex.ucCheckbox
+    Friend WithEvents uchRelTable4 As ObraBex.ucHelp
+    Friend WithEvents uccFreiBit3 As ObraBex.ucCheckbox
+    Friend WithEvents uchRelTable3 As ObraBex.ucHelp
+    Friend WithEvents uccFreiBit2 As ObraBex.ucCheckbox
+    Friend WithEvents uchRelTable2 As ObraBex.ucHelp
+    Friend WithEvents uccFreiBit1 As ObraBex.ucCheckbox
+    Friend WithEvents uchRelTable1 As ObraBex.ucHelp
+    Friend WithEvents ucnFreiNum5 As ObraBex.ucNumber
+    Friend WithEvents ucdFreiDatum1 As ObraBex.ucDate
+    Friend WithEvents ucnFreiNum4 As ObraBex.ucNumber
+    Friend WithEvents ucdFreiDatum2 As ObraBex.ucDate
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucdFreiDatum3 As ObraBex.ucDate
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucdFreiDatum4 As ObraBex.ucDate
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents ucdFreiDatum5 As ObraBex.ucDate
+    Friend WithEvents uctFreiText5 As ObraBex.ucText
+    Friend WithEvents uctFreiText1 As ObraBex.ucText
+    Friend WithEvents uctFreiText4 As ObraBex.ucText
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents gcLager As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvLager As DevExpress.XtraGrid.Views.Grid.GridView
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class F_Losvorgabe
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rc As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcDx As DevExpress.XtraBars.BarAndDockingController
+    Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiPrintPreview As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToPDF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToHTML As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLSX As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToMHT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToText As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToXLS As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiExportToRTF As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInfo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiSpeichernClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcGroup As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchKunde As ObraBex.ucHelp
+    Friend WithEvents lcLaengeBis As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcLaengeVon As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnLaengeBis As ObraBex.ucNumber
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcStklBis As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcStklVon As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uchStklBis As ObraBex.ucHelp
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnLaengeVon As ObraBex.ucNumber
+    Friend WithEvents ucnOrdnung As ObraBex.ucNumber
+    Friend WithEvents uchACL As ObraBex.ucHelp
+    Friend WithEvents uchRindenkennz As ObraBex.ucHelp
+    Friend WithEvents uchStklVon As ObraBex.ucHelp
+    Friend WithEvents uchGkl As ObraBex.ucHelp
+    Friend WithEvents uchHolzsorte As ObraBex.ucHelp
+    Friend WithEvents uchHolzart As ObraBex.ucHelp
+    Friend WithEvents uctLos As ObraBex.ucText
+End Class

@@ -1,0 +1,49 @@
+Partial Class F_OBRINO_Massnahme
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents uccFreiBit2 As ObraBex.ucCheckbox
+    Friend WithEvents uccFreiBit1 As ObraBex.ucCheckbox
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents uctFreiText1 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum3 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1 As ObraBex.ucDate
+    Friend WithEvents gcAufuhrende As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcAusfuhrendeData As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvAusfuhrendeData As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents tgsFreigabe As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgsGesppert As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgsShowMap As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents rpgKartenfunktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiImportGeo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddAuftrag As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSucheWOGemarkung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddWOGem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgWoGem As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiDelWOGem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tgsShowWO As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgsShowGem As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents bbiAddPOI As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddLine As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAddPolygon As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bliFlacheSoll As DevExpress.XtraBars.BarLinkContainerItem
+    Friend WithEvents bbiSumEinsatzflache As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSchnittsumWO As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSchnittsumGem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSumWO As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSumGem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ucdDatumGesperrt As ObraBex.ucDate
+    Friend WithEvents uctGesperrtName As ObraBex.ucText
+    Friend WithEvents uctFreigabeName As ObraBex.ucText
+    Friend WithEvents ucdDatumFreigabe As ObraBex.ucDate
+    Friend WithEvents xtcMain As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpMainMassnahme As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpMainAusschreibung As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpMainArbeitsauftrag As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpMainAuftrag As DevExpress.XtraTab.XtraTabPage
+End Class

@@ -1,0 +1,51 @@
+Partial Class F_RibbCustAddon
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcMenu As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents badcMenuDx As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiCheckAction As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ofdImage As OpenFileDialog
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiAbfragePrufen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BehaviorManager1 As DevExpress.Utils.Behaviors.BehaviorManager
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcAddon As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvAddon As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccIsReport As ObraBex.ucCheckbox
+    Friend WithEvents uccWaitProcess As ObraBex.ucCheckbox
+    Friend WithEvents tbParameter As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmbParameters As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents gcSQLCommand As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents meSQLCommand As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents sbChooseExe As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents peImg32 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents sbImg32Del As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbImg32Add As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents uchModule As ObraBex.ucHelp
+    Friend WithEvents uchForm As ObraBex.ucHelp
+    Friend WithEvents lcImg32 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcImg16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents peImg16 As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents sbImg16Del As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbImg16Add As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lcParameter As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lcCommand As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uctName As ObraBex.ucText
+    Friend WithEvents uctCommand As ObraBex.ucText
+    Friend WithEvents sbChooseDir As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lcWorkingDir As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents uctWorkingDir As ObraBex.ucText
+    Friend WithEvents uccRefreshData As ObraBex.ucCheckbox
+    Friend WithEvents bbiCopy As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class F_Vertrag_SerienAnderung
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents rcVertSerienAnderung As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents badcVertSerienAnderungDx As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents bbiSerienAnderung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiKopieren As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bciBeziechAktualisieren As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcPreisAnderung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcPreisProzent As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnPreisFixwert As ObraBex.ucNumber
+    Friend WithEvents ucnPreisAbsolut As ObraBex.ucNumber
+    Friend WithEvents ucnPreisProzentual As ObraBex.ucNumber
+    Friend WithEvents rgPreis As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents gcMengeAnderung As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lcMengenProzent As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnMengenFixwert As ObraBex.ucNumber
+    Friend WithEvents ucnMengenAbsolut As ObraBex.ucNumber
+    Friend WithEvents ucnMengenProzentual As ObraBex.ucNumber
+    Friend WithEvents rgMengen As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents gcFilter As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccHolzart As ObraBex.ucCheckbox
+    Friend WithEvents uccHolzsorte As ObraBex.ucCheckbox
+    Friend WithEvents uccStkl As ObraBex.ucCheckbox
+    Friend WithEvents uccLaenge As ObraBex.ucCheckbox
+    Friend WithEvents uccGkl As ObraBex.ucCheckbox
+    Friend WithEvents lcLangeBis As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnLaengeVon As ObraBex.ucNumber
+    Friend WithEvents ucnLaengeBis As ObraBex.ucNumber
+    Friend WithEvents uctHolzsorte As ObraBex.ucText
+    Friend WithEvents uctGkl As ObraBex.ucText
+    Friend WithEvents uctStkl As ObraBex.ucText
+    Friend WithEvents uctHolzart As ObraBex.ucText
+    Friend WithEvents uccLosdatumBis As ObraBex.ucCheckbox
+    Friend WithEvents uccPolterdatumBis As ObraBex.ucCheckbox
+    Friend WithEvents uccListendatumBis As ObraBex.ucCheckbox
+    Friend WithEvents ucdLosdatumBis As ObraBex.ucDate
+    Friend WithEvents ucdPolterdatumBis As ObraBex.ucDate
+    Friend WithEvents ucdListendatumBis As ObraBex.ucDate
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uccMwst As ObraBex.ucCheckbox
+    Friend WithEvents uchMwst As ObraBex.ucHelp
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+End Class

@@ -1,0 +1,8 @@
+Public Enum PlanItemTyp As Integer
+    ''' <summary>
+    ''' None is 0, so a default PlanItemTyp is None.
+    ''' </summary>
+    None = 0
+    Auftrag = 1
+    BemerkungDay = 2
+End Enum

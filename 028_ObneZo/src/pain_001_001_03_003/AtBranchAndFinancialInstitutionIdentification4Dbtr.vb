@@ -1,0 +1,22 @@
+Imports System.CodeDom.Compiler
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+Imports System.ComponentModel.DataAnnotations
+
+Namespace pain_001_001_03_003
+
+    ''' <summary>
+    ''' Debtor-side twin of the Cdtr class. It has the same base and no members, and differs only in
+    ''' its XmlType name.
+    ''' </summary>
+    <Serializable>
+    <GeneratedCode("XmlSchemaClassGenerator", "2.1.1144.0")>
+    <XmlType("AT_BranchAndFinancialInstitutionIdentification4_Dbtr", Namespace:="ISO:pain.001.001.03:APC:STUZZA:payments:003")>
+    <DesignerCategory("code")>
+    <DebuggerStepThrough()>
+    Public Class AtBranchAndFinancialInstitutionIdentification4Dbtr
+        Inherits BranchAndFinancialInstitutionIdentification4
+
+    End Class
+
+End Namespace

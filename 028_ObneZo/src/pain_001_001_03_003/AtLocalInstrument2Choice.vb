@@ -1,0 +1,22 @@
+Imports System.CodeDom.Compiler
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+Imports System.ComponentModel.DataAnnotations
+
+Namespace pain_001_001_03_003
+
+    ''' <summary>
+    ''' Adds no members. It only carries the AT_LocalInstrument2Choice schema type name for the base
+    ''' choice.
+    ''' </summary>
+    <Serializable>
+    <GeneratedCode("XmlSchemaClassGenerator", "2.1.1144.0")>
+    <XmlType("AT_LocalInstrument2Choice", Namespace:="ISO:pain.001.001.03:APC:STUZZA:payments:003")>
+    <DesignerCategory("code")>
+    <DebuggerStepThrough()>
+    Public Class AtLocalInstrument2Choice
+        Inherits LocalInstrument2Choice
+
+    End Class
+
+End Namespace

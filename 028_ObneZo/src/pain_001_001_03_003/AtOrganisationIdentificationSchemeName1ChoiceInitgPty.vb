@@ -1,0 +1,22 @@
+Imports System.CodeDom.Compiler
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+Imports System.ComponentModel.DataAnnotations
+
+Namespace pain_001_001_03_003
+
+    '''<summary>
+    '''ISO 20022
+    ''' AT OrganisationIdentificationSchemeName1Choice
+    '''</summary>
+    <Serializable>
+    <GeneratedCode("XmlSchemaClassGenerator", "2.1.1144.0")>
+    <XmlType("AT_OrganisationIdentificationSchemeName1Choice_InitgPty", Namespace:="ISO:pain.001.001.03:APC:STUZZA:payments:003")>
+    <DesignerCategory("code")>
+    <DebuggerStepThrough()>
+    Public Class AtOrganisationIdentificationSchemeName1ChoiceInitgPty
+        Inherits OrganisationIdentificationSchemeName1Choice
+
+    End Class
+
+End Namespace

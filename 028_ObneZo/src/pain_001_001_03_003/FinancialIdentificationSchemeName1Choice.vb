@@ -1,0 +1,31 @@
+Imports System
+Imports System.CodeDom
+Imports System.CodeDom.Compiler
+Imports System.ComponentModel
+Imports System.Diagnostics
+Imports System.Xml
+Imports System.Xml.Schema
+Imports System.Xml.Serialization
+Namespace pain_001_001_03_003
+<System.SerializableAttribute(),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("XmlSchemaClassGenerator", "2.1.1144.0"),  _
+ System.Xml.Serialization.XmlTypeAttribute("FinancialIdentificationSchemeName1Choice", [Namespace]:="ISO:pain.001.001.03:APC:STUZZA:payments:003"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code")>  _
+Public Class FinancialIdentificationSchemeName1Choice
+    
+    ''' <summary>
+    ''' Cd allows up to four characters and Prtry up to 35. Each is written on its own whenever it
+    ''' is non-null.
+    ''' </summary>
+    <Xml.Serialization.XmlElementAttribute("Cd"),  _
+     System.ComponentModel.DataAnnotations.MinLengthAttribute(1),  _
+     System.ComponentModel.DataAnnotations.MaxLengthAttribute(4)>  _
+    Public Property Cd() As String
+    
+    <Xml.Serialization.XmlElementAttribute("Prtry"),  _
+     System.ComponentModel.DataAnnotations.MinLengthAttribute(1),  _
+     System.ComponentModel.DataAnnotations.MaxLengthAttribute(35)>  _
+    Public Property Prtry() As String
+End Class
+End Namespace

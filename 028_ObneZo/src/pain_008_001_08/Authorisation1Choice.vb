@@ -1,0 +1,53 @@
+Imports System.ComponentModel
+Imports System.ComponentModel.DataAnnotations
+Imports System.CodeDom.Compiler
+Imports System.Xml.Serialization
+
+Namespace pain_008_001_08
+''' <summary>
+''' Set either Cd or Prtry, not both; this class does not check which one is set.
+''' </summary>
+<Serializable()>
+<GeneratedCode("XmlSchemaClassGenerator", "2.1.1144.0")>
+<XmlType("Authorisation1Choice", [Namespace]:="urn:iso:std:iso:20022:tech:xsd:pain.008.001.08")>
+<DebuggerStepThrough()>
+<DesignerCategory("code")>
+Public Class Authorisation1Choice
+	Private _Cd As Authorisation1Code
+	Private _cdSpecified As Boolean
+	Private _Prtry As String
+	''' <summary>
+	''' Cd is written only when CdSpecified is True, so set both. Otherwise only Prtry is written,
+	''' and only if it is not null.
+	''' </summary>
+	<XmlElement("Cd")>
+	Public Property Cd() As Authorisation1Code
+		Get
+			Return Me._Cd
+		End Get
+		Set
+			Me._Cd = Value
+		End Set
+	End Property
+	<XmlIgnore()>
+	Public Property CdSpecified() As Boolean
+		Get
+			Return Me._cdSpecified
+		End Get
+		Set
+			Me._cdSpecified = Value
+		End Set
+	End Property
+	<MinLength(1)>
+	<MaxLength(128)>
+	<XmlElement("Prtry")>
+	Public Property Prtry() As String
+		Get
+			Return Me._Prtry
+		End Get
+		Set
+			Me._Prtry = Value
+		End Set
+	End Property
+End Class
+End Namespace

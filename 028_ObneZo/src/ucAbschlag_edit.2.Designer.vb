@@ -1,0 +1,54 @@
+Partial Class ucAbschlag_edit
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents rcAbschlag As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents badcKopfx As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents ricbStatistik As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents rpgKonfiguration As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiUp As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDown As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents grcoMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents sbDelete As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAdd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcMain As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvMain As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents gc1 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLINE As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colSTATISTIK As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colchkSubSet As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colSubSet As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemButtonEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents colBASISWERT_VON As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colBASISWERT_BIS As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colBEZEICHNUNG As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colWERT As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colMwstWieHolz As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colMwst As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colSkonto As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemCheckEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colWhen0Unterdrucken As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemCheckEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colWERT_LINE As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents colKOSTENTRAEGER As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTAETIGKEIT As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colKOSTENART As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colERLOSART As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colErloesrelevant As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemCheckEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colKontoAufwand As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colKontoErlos As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand1 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+End Class

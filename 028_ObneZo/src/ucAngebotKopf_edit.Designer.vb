@@ -1,0 +1,1324 @@
+Partial Class ucAngebotKopf_edit
+    Inherits ObneZo.BaseWizzardPage
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich. Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.rcKop_edit = New DevExpress.XtraBars.Ribbon.RibbonControl()
+        Me.badcKopfx = New DevExpress.XtraBars.BarAndDockingController(Me.components)
+        Me.svgImageSmall = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.BarButtonItem1 = New DevExpress.XtraBars.BarButtonItem()
+        Me.BarButtonItem2 = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiBearbeiten = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiSpeichern = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiAbbrechen = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiInfo = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiClose = New DevExpress.XtraBars.BarButtonItem()
+        Me.bbiWeiter = New DevExpress.XtraBars.BarButtonItem()
+        Me.btsiSkontoHolz = New DevExpress.XtraBars.BarToggleSwitchItem()
+        Me.btsiSkontoWaren = New DevExpress.XtraBars.BarToggleSwitchItem()
+        Me.svgImageLarge = New DevExpress.Utils.SvgImageCollection(Me.components)
+        Me.rpMainMenu = New DevExpress.XtraBars.Ribbon.RibbonPage()
+        Me.rpgAktionen = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgSkonto = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.rpgClose = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
+        Me.gcSize = New DevExpress.XtraEditors.GroupControl()
+        Me.gcRechKopf_Frei = New DevExpress.XtraEditors.GroupControl()
+        Me.uccFreiCheck3 = New ObraBex.ucCheckbox()
+        Me.uccFreiCheck2 = New ObraBex.ucCheckbox()
+        Me.uccFreiCheck1 = New ObraBex.ucCheckbox()
+        Me.uchRelTable3 = New ObraBex.ucHelp()
+        Me.uctFreiText3 = New ObraBex.ucText()
+        Me.uchRelTable2 = New ObraBex.ucHelp()
+        Me.uctFreiText2 = New ObraBex.ucText()
+        Me.uchRelTable1 = New ObraBex.ucHelp()
+        Me.ucnFreiNum3 = New ObraBex.ucNumber()
+        Me.ucnFreiNum2 = New ObraBex.ucNumber()
+        Me.ucnFreiNum1 = New ObraBex.ucNumber()
+        Me.uctFreiText1 = New ObraBex.ucText()
+        Me.ucdFreiDatum3 = New ObraBex.ucDate()
+        Me.ucdFreiDatum2 = New ObraBex.ucDate()
+        Me.ucdFreiDatum1 = New ObraBex.ucDate()
+        Me.gcSec = New DevExpress.XtraEditors.GroupControl()
+        Me.uchZahlart = New ObraBex.ucHelp()
+        Me.uchGeschaeftsfall = New ObraBex.ucHelp()
+        Me.uctFrembBelegNR = New ObraBex.ucText()
+        Me.ucrBemerkungIntern = New ObraBex.ucRTF()
+        Me.ucrBemerkungExtern = New ObraBex.ucRTF()
+        Me.ucnNettoPreise = New ObraBex.ucNumber()
+        Me.gcMain = New DevExpress.XtraEditors.GroupControl()
+        Me.uchAuftrag_Kopf = New ObraBex.ucHelp()
+        Me.ucdDatumBis = New ObraBex.ucDate()
+        Me.ucdDatumVon = New ObraBex.ucDate()
+        Me.uchStatus = New ObraBex.ucHelp()
+        Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
+        Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
+        Me.ucnSkonto2 = New ObraBex.ucNumber()
+        Me.ucnSkonto1 = New ObraBex.ucNumber()
+        Me.uchNettoBrutto = New ObraBex.ucHelp()
+        Me.uchKatPreise = New ObraBex.ucHelp()
+        Me.uchLieferart = New ObraBex.ucHelp()
+        Me.uchACL = New ObraBex.ucHelp()
+        Me.ucdLeistBring = New ObraBex.ucDate()
+        Me.ucnSkontoTage2 = New ObraBex.ucNumber()
+        Me.ucnSkontoTage1 = New ObraBex.ucNumber()
+        Me.ucnNettoTage = New ObraBex.ucNumber()
+        Me.ucdDatumSkonto2 = New ObraBex.ucDate()
+        Me.uchRechnungsart = New ObraBex.ucHelp()
+        Me.uctNummer = New ObraBex.ucText()
+        Me.ucdDatumSkonto1 = New ObraBex.ucDate()
+        Me.ucdDatumLiefer = New ObraBex.ucDate()
+        Me.ucdDatumNetto = New ObraBex.ucDate()
+        Me.ucdDatumRech = New ObraBex.ucDate()
+        CType(Me.rcKop_edit, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.badcKopfx, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gcSize, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcSize.SuspendLayout()
+        CType(Me.gcRechKopf_Frei, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcRechKopf_Frei.SuspendLayout()
+        CType(Me.gcSec, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcSec.SuspendLayout()
+        CType(Me.gcMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gcMain.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'rcKop_edit
+        '
+        Me.rcKop_edit.AutoSizeItems = True
+        Me.rcKop_edit.Controller = Me.badcKopfx
+        Me.rcKop_edit.ExpandCollapseItem.Id = 0
+        Me.rcKop_edit.Images = Me.svgImageSmall
+        Me.rcKop_edit.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcKop_edit.ExpandCollapseItem, Me.BarButtonItem1, Me.BarButtonItem2, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiInfo, Me.bbiClose, Me.bbiWeiter, Me.btsiSkontoHolz, Me.btsiSkontoWaren})
+        Me.rcKop_edit.LargeImages = Me.svgImageLarge
+        Me.rcKop_edit.Location = New System.Drawing.Point(0, 0)
+        Me.rcKop_edit.MaxItemId = 11
+        Me.rcKop_edit.Name = "rcKop_edit"
+        Me.rcKop_edit.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu})
+        Me.rcKop_edit.Size = New System.Drawing.Size(1040, 150)
+        '
+        'badcKopfx
+        '
+        Me.badcKopfx.PaintStyleName = "Skin"
+        Me.badcKopfx.PropertiesBar.AllowLinkLighting = False
+        Me.badcKopfx.PropertiesDocking.ViewStyle = DevExpress.XtraBars.Docking2010.Views.DockingViewStyle.Light
+        '
+        'svgImageSmall
+        '
+        Me.svgImageSmall.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageSmall.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'BarButtonItem1
+        '
+        Me.BarButtonItem1.Caption = "OK"
+        Me.BarButtonItem1.Id = 1
+        Me.BarButtonItem1.Name = "BarButtonItem1"
+        '
+        'BarButtonItem2
+        '
+        Me.BarButtonItem2.Caption = "Close"
+        Me.BarButtonItem2.Id = 2
+        Me.BarButtonItem2.Name = "BarButtonItem2"
+        '
+        'bbiBearbeiten
+        '
+        Me.bbiBearbeiten.Caption = "Bearbeiten$"
+        Me.bbiBearbeiten.Id = 3
+        Me.bbiBearbeiten.ImageOptions.ImageKey = "edit"
+        Me.bbiBearbeiten.ImageOptions.LargeImageKey = "edit"
+        Me.bbiBearbeiten.Name = "bbiBearbeiten"
+        '
+        'bbiSpeichern
+        '
+        Me.bbiSpeichern.Caption = "Speichern$"
+        Me.bbiSpeichern.CausesValidation = True
+        Me.bbiSpeichern.Id = 4
+        Me.bbiSpeichern.ImageOptions.ImageKey = "save"
+        Me.bbiSpeichern.ImageOptions.LargeImageKey = "save"
+        Me.bbiSpeichern.Name = "bbiSpeichern"
+        '
+        'bbiAbbrechen
+        '
+        Me.bbiAbbrechen.Caption = "Abbrechen$"
+        Me.bbiAbbrechen.CategoryGuid = New System.Guid("6ffddb2b-9015-4d97-a4c1-91613e0ef537")
+        Me.bbiAbbrechen.Id = 5
+        Me.bbiAbbrechen.ImageOptions.ImageKey = "undo"
+        Me.bbiAbbrechen.ImageOptions.LargeImageKey = "undo"
+        Me.bbiAbbrechen.Name = "bbiAbbrechen"
+        '
+        'bbiInfo
+        '
+        Me.bbiInfo.Caption = "Info$"
+        Me.bbiInfo.CategoryGuid = New System.Guid("6ffddb2b-9015-4d97-a4c1-91613e0ef537")
+        Me.bbiInfo.Id = 6
+        Me.bbiInfo.ImageOptions.ImageKey = "functionsinformation"
+        Me.bbiInfo.ImageOptions.LargeImageKey = "functionsinformation"
+        Me.bbiInfo.Name = "bbiInfo"
+        '
+        'bbiClose
+        '
+        Me.bbiClose.Caption = "Schließen$"
+        Me.bbiClose.CategoryGuid = New System.Guid("6ffddb2b-9015-4d97-a4c1-91613e0ef537")
+        Me.bbiClose.Id = 7
+        Me.bbiClose.ImageOptions.ImageKey = "close"
+        Me.bbiClose.ImageOptions.LargeImageKey = "close"
+        Me.bbiClose.Name = "bbiClose"
+        '
+        'bbiWeiter
+        '
+        Me.bbiWeiter.Caption = "Weiter$"
+        Me.bbiWeiter.Id = 8
+        Me.bbiWeiter.ImageOptions.ImageKey = "nextview"
+        Me.bbiWeiter.ImageOptions.LargeImageKey = "nextview"
+        Me.bbiWeiter.Name = "bbiWeiter"
+        Me.bbiWeiter.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+        '
+        'btsiSkontoHolz
+        '
+        Me.btsiSkontoHolz.Caption = "Skonto Holz$"
+        Me.btsiSkontoHolz.Id = 9
+        Me.btsiSkontoHolz.Name = "btsiSkontoHolz"
+        '
+        'btsiSkontoWaren
+        '
+        Me.btsiSkontoWaren.Caption = "Skonto Artikel$"
+        Me.btsiSkontoWaren.Id = 10
+        Me.btsiSkontoWaren.Name = "btsiSkontoWaren"
+        '
+        'svgImageLarge
+        '
+        Me.svgImageLarge.ImageSize = New System.Drawing.Size(32, 32)
+        Me.svgImageLarge.Add("3flags", "MidetorSVGImageGallery.Icons.3flags.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("5quarters", "MidetorSVGImageGallery.Icons.5quarters.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("about", "MidetorSVGImageGallery.Icons.about.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("accounting", "MidetorSVGImageGallery.Icons.accounting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_add", "MidetorSVGImageGallery.Icons.actions_add.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_calendar", "MidetorSVGImageGallery.Icons.actions_calendar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Check", "MidetorSVGImageGallery.Icons.Actions_Check.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Clear", "MidetorSVGImageGallery.Icons.Actions_Clear.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_comment", "MidetorSVGImageGallery.Icons.actions_comment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_deletecircled", "MidetorSVGImageGallery.Icons.actions_deletecircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_edit", "MidetorSVGImageGallery.Icons.actions_edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag", "MidetorSVGImageGallery.Icons.actions_flag.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_forbid", "MidetorSVGImageGallery.Icons.actions_forbid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_fullscreen", "MidetorSVGImageGallery.Icons.actions_fullscreen.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_list", "MidetorSVGImageGallery.Icons.actions_list.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_refresh", "MidetorSVGImageGallery.Icons.actions_refresh.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_remove", "MidetorSVGImageGallery.Icons.actions_remove.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_send", "MidetorSVGImageGallery.Icons.actions_send.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_table", "MidetorSVGImageGallery.Icons.actions_table.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_trash", "MidetorSVGImageGallery.Icons.actions_trash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_user", "MidetorSVGImageGallery.Icons.actions_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_zoom", "MidetorSVGImageGallery.Icons.actions_zoom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addfile", "MidetorSVGImageGallery.Icons.addfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalbottom", "MidetorSVGImageGallery.Icons.alignhorizontalbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontalcenter", "MidetorSVGImageGallery.Icons.alignhorizontalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignhorizontaltop", "MidetorSVGImageGallery.Icons.alignhorizontaltop.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignverticalcenter", "MidetorSVGImageGallery.Icons.alignverticalcenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("allowuserstoeditranges", "MidetorSVGImageGallery.Icons.allowuserstoeditranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("applychanges", "MidetorSVGImageGallery.Icons.applychanges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("assigntask", "MidetorSVGImageGallery.Icons.assigntask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("boundimage", "MidetorSVGImageGallery.Icons.boundimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_appointment", "MidetorSVGImageGallery.Icons.bo_appointment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contact", "MidetorSVGImageGallery.Icons.bo_contact.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_contract", "MidetorSVGImageGallery.Icons.bo_contract.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_department", "MidetorSVGImageGallery.Icons.bo_department.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_employee", "MidetorSVGImageGallery.Icons.bo_employee.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_lead", "MidetorSVGImageGallery.Icons.bo_lead.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_localization", "MidetorSVGImageGallery.Icons.bo_localization.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_mydetails", "MidetorSVGImageGallery.Icons.bo_mydetails.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_notifications", "MidetorSVGImageGallery.Icons.bo_notifications.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order", "MidetorSVGImageGallery.Icons.bo_order.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_order_item", "MidetorSVGImageGallery.Icons.bo_order_item.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_person", "MidetorSVGImageGallery.Icons.bo_person.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_position", "MidetorSVGImageGallery.Icons.bo_position.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_price", "MidetorSVGImageGallery.Icons.bo_price.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_product_group", "MidetorSVGImageGallery.Icons.bo_product_group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission", "MidetorSVGImageGallery.Icons.bo_security_permission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_security_permission_member", "MidetorSVGImageGallery.Icons.bo_security_permission_member.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_statemachine", "MidetorSVGImageGallery.Icons.bo_statemachine.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_user", "MidetorSVGImageGallery.Icons.bo_user.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("bo_Vendor", "MidetorSVGImageGallery.Icons.bo_Vendor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_businesswoman", "MidetorSVGImageGallery.Icons.business_businesswoman.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_cash", "MidetorSVGImageGallery.Icons.business_cash.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_euro", "MidetorSVGImageGallery.Icons.business_euro.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_eurocircled", "MidetorSVGImageGallery.Icons.business_eurocircled.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_money", "MidetorSVGImageGallery.Icons.business_money.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("business_world", "MidetorSVGImageGallery.Icons.business_world.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("calculatenow", "MidetorSVGImageGallery.Icons.calculatenow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cancel", "MidetorSVGImageGallery.Icons.cancel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("cellsautoheight", "MidetorSVGImageGallery.Icons.cellsautoheight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chart", "MidetorSVGImageGallery.Icons.chart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartdatalabels_linecenter", "MidetorSVGImageGallery.Icons.chartdatalabels_linecenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_bar3d", "MidetorSVGImageGallery.Icons.charttype_bar3d.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_point", "MidetorSVGImageGallery.Icons.charttype_point.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polararea", "MidetorSVGImageGallery.Icons.charttype_polararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_rangebar", "MidetorSVGImageGallery.Icons.charttype_rangebar.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("chartverticalaxis_logscale", "MidetorSVGImageGallery.Icons.chartverticalaxis_logscale.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("checkbox", "MidetorSVGImageGallery.Icons.checkbox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("choroplethmap", "MidetorSVGImageGallery.Icons.choroplethmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("circularlayout", "MidetorSVGImageGallery.Icons.circularlayout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("clearhyperlinks", "MidetorSVGImageGallery.Icons.clearhyperlinks.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("close", "MidetorSVGImageGallery.Icons.close.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("colors", "MidetorSVGImageGallery.Icons.colors.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("conditionalformatting", "MidetorSVGImageGallery.Icons.conditionalformatting.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("copy", "MidetorSVGImageGallery.Icons.copy.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("createconemanhattanbarchart", "MidetorSVGImageGallery.Icons.createconemanhattanbarchart.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("crossdatasourcefiltering", "MidetorSVGImageGallery.Icons.crossdatasourcefiltering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customercontactdirectory", "MidetorSVGImageGallery.Icons.customercontactdirectory.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicklocations", "MidetorSVGImageGallery.Icons.customerquicklocations.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("customerquicksales", "MidetorSVGImageGallery.Icons.customerquicksales.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("datapanel", "MidetorSVGImageGallery.Icons.datapanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultmap", "MidetorSVGImageGallery.Icons.defaultmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("defaultprinter", "MidetorSVGImageGallery.Icons.defaultprinter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definednameuseinformula", "MidetorSVGImageGallery.Icons.definednameuseinformula.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("definename", "MidetorSVGImageGallery.Icons.definename.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("del", "MidetorSVGImageGallery.Icons.del.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletequery", "MidetorSVGImageGallery.Icons.deletequery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletetable", "MidetorSVGImageGallery.Icons.deletetable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("documentpdf", "MidetorSVGImageGallery.Icons.documentpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("drilldown", "MidetorSVGImageGallery.Icons.drilldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("droplinesnone", "MidetorSVGImageGallery.Icons.droplinesnone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("edit", "MidetorSVGImageGallery.Icons.edit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editdatetimeperiods", "MidetorSVGImageGallery.Icons.editdatetimeperiods.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editfilter", "MidetorSVGImageGallery.Icons.editfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editnames", "MidetorSVGImageGallery.Icons.editnames.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editquery", "MidetorSVGImageGallery.Icons.editquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("editrangepermission", "MidetorSVGImageGallery.Icons.editrangepermission.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeeprofile", "MidetorSVGImageGallery.Icons.employeeprofile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickexellece", "MidetorSVGImageGallery.Icons.employeequickexellece.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("employeequickwelcome", "MidetorSVGImageGallery.Icons.employeequickwelcome.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandbookmark", "MidetorSVGImageGallery.Icons.expandbookmark.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandcollapse", "MidetorSVGImageGallery.Icons.expandcollapse.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("expandfieldpivottable", "MidetorSVGImageGallery.Icons.expandfieldpivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Export", "MidetorSVGImageGallery.Icons.Export.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportas", "MidetorSVGImageGallery.Icons.exportas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportdiagram_jpeg", "MidetorSVGImageGallery.Icons.exportdiagram_jpeg.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("exportfile", "MidetorSVGImageGallery.Icons.exportfile.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToCSV", "MidetorSVGImageGallery.Icons.ExportToCSV.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOC", "MidetorSVGImageGallery.Icons.ExportToDOC.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToDOCX", "MidetorSVGImageGallery.Icons.ExportToDOCX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToEPUB", "MidetorSVGImageGallery.Icons.ExportToEPUB.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToHTML", "MidetorSVGImageGallery.Icons.ExportToHTML.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToIMG", "MidetorSVGImageGallery.Icons.ExportToIMG.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToMHT", "MidetorSVGImageGallery.Icons.ExportToMHT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToODT", "MidetorSVGImageGallery.Icons.ExportToODT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToPDF", "MidetorSVGImageGallery.Icons.ExportToPDF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToRTF", "MidetorSVGImageGallery.Icons.ExportToRTF.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToTXT", "MidetorSVGImageGallery.Icons.ExportToTXT.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLS", "MidetorSVGImageGallery.Icons.ExportToXLS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXPS", "MidetorSVGImageGallery.Icons.ExportToXPS.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("filldown", "MidetorSVGImageGallery.Icons.filldown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("find", "MidetorSVGImageGallery.Icons.find.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("floatingobjectsendbehindtext", "MidetorSVGImageGallery.Icons.floatingobjectsendbehindtext.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("folderpanel", "MidetorSVGImageGallery.Icons.folderpanel.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("footer", "MidetorSVGImageGallery.Icons.footer.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionscompatibility", "MidetorSVGImageGallery.Icons.functionscompatibility.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsinformation", "MidetorSVGImageGallery.Icons.functionsinformation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("functionsweb", "MidetorSVGImageGallery.Icons.functionsweb.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("geopointmaps", "MidetorSVGImageGallery.Icons.geopointmaps.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_mail", "MidetorSVGImageGallery.Icons.glyph_mail.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("glyph_phone", "MidetorSVGImageGallery.Icons.glyph_phone.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("gridcolumnfixedwidth", "MidetorSVGImageGallery.Icons.gridcolumnfixedwidth.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("group", "MidetorSVGImageGallery.Icons.group.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("header", "MidetorSVGImageGallery.Icons.header.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("highlight", "MidetorSVGImageGallery.Icons.highlight.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageimport", "MidetorSVGImageGallery.Icons.imageimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("imageload", "MidetorSVGImageGallery.Icons.imageload.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("image_stretchmode", "MidetorSVGImageGallery.Icons.image_stretchmode.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("import", "MidetorSVGImageGallery.Icons.import.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("importmap", "MidetorSVGImageGallery.Icons.importmap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("initialstate", "MidetorSVGImageGallery.Icons.initialstate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertbubblemap", "MidetorSVGImageGallery.Icons.insertbubblemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertdatafield", "MidetorSVGImageGallery.Icons.insertdatafield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertfield", "MidetorSVGImageGallery.Icons.insertfield.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertpiemap", "MidetorSVGImageGallery.Icons.insertpiemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertsheet", "MidetorSVGImageGallery.Icons.insertsheet.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablecells", "MidetorSVGImageGallery.Icons.inserttablecells.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttableofcontents", "MidetorSVGImageGallery.Icons.inserttableofcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("inserttablerowsbelow", "MidetorSVGImageGallery.Icons.inserttablerowsbelow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("itemtypechecked", "MidetorSVGImageGallery.Icons.itemtypechecked.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("loadimage", "MidetorSVGImageGallery.Icons.loadimage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mailmerge", "MidetorSVGImageGallery.Icons.mailmerge.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit", "MidetorSVGImageGallery.Icons.mapit.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("markcomplete", "MidetorSVGImageGallery.Icons.markcomplete.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movedown", "MidetorSVGImageGallery.Icons.movedown.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("movepivottable", "MidetorSVGImageGallery.Icons.movepivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("moveup", "MidetorSVGImageGallery.Icons.moveup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multipledocuments", "MidetorSVGImageGallery.Icons.multipledocuments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("namemanager", "MidetorSVGImageGallery.Icons.namemanager.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("navigation", "MidetorSVGImageGallery.Icons.navigation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("new", "MidetorSVGImageGallery.Icons.new.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("neworder", "MidetorSVGImageGallery.Icons.neworder.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newproduct", "MidetorSVGImageGallery.Icons.newproduct.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("newtask", "MidetorSVGImageGallery.Icons.newtask.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next", "MidetorSVGImageGallery.Icons.next.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("nextview", "MidetorSVGImageGallery.Icons.nextview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("none", "MidetorSVGImageGallery.Icons.none.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open", "MidetorSVGImageGallery.Icons.open.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("open2", "MidetorSVGImageGallery.Icons.open2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("outlookimport", "MidetorSVGImageGallery.Icons.outlookimport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("panelbottom", "MidetorSVGImageGallery.Icons.panelbottom.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("payment", "MidetorSVGImageGallery.Icons.payment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("paymentunpaid", "MidetorSVGImageGallery.Icons.paymentunpaid.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pencolor", "MidetorSVGImageGallery.Icons.pencolor.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pinbutton", "MidetorSVGImageGallery.Icons.pinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("pivottablecalculationsfieldsitemssetsgroup", "MidetorSVGImageGallery.Icons.pivottablecalculationsfieldsitemssetsgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("preview", "MidetorSVGImageGallery.Icons.preview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("print", "MidetorSVGImageGallery.Icons.print.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printarea", "MidetorSVGImageGallery.Icons.printarea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printlayoutview", "MidetorSVGImageGallery.Icons.printlayoutview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("printquick", "MidetorSVGImageGallery.Icons.printquick.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productorderdetail-21", "MidetorSVGImageGallery.Icons.productorderdetail-21.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("productquickshippments", "MidetorSVGImageGallery.Icons.productquickshippments.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("reddatabargradient", "MidetorSVGImageGallery.Icons.reddatabargradient.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("redtoblack", "MidetorSVGImageGallery.Icons.redtoblack.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("refund", "MidetorSVGImageGallery.Icons.refund.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removecellscommandgroup", "MidetorSVGImageGallery.Icons.removecellscommandgroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("removegroupfooter", "MidetorSVGImageGallery.Icons.removegroupfooter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("repeatcolumnheadersoneverypage", "MidetorSVGImageGallery.Icons.repeatcolumnheadersoneverypage.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("replace", "MidetorSVGImageGallery.Icons.replace.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("resetrange", "MidetorSVGImageGallery.Icons.resetrange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("salesanalysis", "MidetorSVGImageGallery.Icons.salesanalysis.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("save", "MidetorSVGImageGallery.Icons.save.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveall", "MidetorSVGImageGallery.Icons.saveall.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveandclose", "MidetorSVGImageGallery.Icons.saveandclose.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("saveas", "MidetorSVGImageGallery.Icons.saveas.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_key", "MidetorSVGImageGallery.Icons.security_key.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("security_unlock", "MidetorSVGImageGallery.Icons.security_unlock.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sendpdf", "MidetorSVGImageGallery.Icons.sendpdf.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shipment", "MidetorSVGImageGallery.Icons.shipment.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shopping_delivery", "MidetorSVGImageGallery.Icons.shopping_delivery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("shortdate", "MidetorSVGImageGallery.Icons.shortdate.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showprintpreview", "MidetorSVGImageGallery.Icons.showprintpreview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("showranges", "MidetorSVGImageGallery.Icons.showranges.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlemasterfilter", "MidetorSVGImageGallery.Icons.singlemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("singlepageview", "MidetorSVGImageGallery.Icons.singlepageview.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("snapdeletelist", "MidetorSVGImageGallery.Icons.snapdeletelist.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotal", "MidetorSVGImageGallery.Icons.subtotal.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("subtotalspivottable", "MidetorSVGImageGallery.Icons.subtotalspivottable.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableautofitcontents", "MidetorSVGImageGallery.Icons.tableautofitcontents.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("tableconverttorange", "MidetorSVGImageGallery.Icons.tableconverttorange.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("textannotation", "MidetorSVGImageGallery.Icons.textannotation.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_allmarkup", "MidetorSVGImageGallery.Icons.trackingchanges_allmarkup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("trackingchanges_locktracking", "MidetorSVGImageGallery.Icons.trackingchanges_locktracking.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_doorhanger", "MidetorSVGImageGallery.Icons.travel_doorhanger.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_map", "MidetorSVGImageGallery.Icons.travel_map.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_passport", "MidetorSVGImageGallery.Icons.travel_passport.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_train", "MidetorSVGImageGallery.Icons.travel_train.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("travel_walk", "MidetorSVGImageGallery.Icons.travel_walk.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("treemap", "MidetorSVGImageGallery.Icons.treemap.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("undo", "MidetorSVGImageGallery.Icons.undo.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ungroup", "MidetorSVGImageGallery.Icons.ungroup.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("unpinbutton", "MidetorSVGImageGallery.Icons.unpinbutton.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("workinghours", "MidetorSVGImageGallery.Icons.workinghours.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("yaxissettings", "MidetorSVGImageGallery.Icons.yaxissettings.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Actions_Attach", "MidetorSVGImageGallery.Icons.Actions_Attach.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag-yellow", "MidetorSVGImageGallery.Icons.actions_flag-yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_blue", "MidetorSVGImageGallery.Icons.actions_flag_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("actions_flag_green", "MidetorSVGImageGallery.Icons.actions_flag_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("adddatasource", "MidetorSVGImageGallery.Icons.adddatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("addquery", "MidetorSVGImageGallery.Icons.addquery.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("alignmentcentercenter", "MidetorSVGImageGallery.Icons.alignmentcentercenter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("Business_Target", "MidetorSVGImageGallery.Icons.Business_Target.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("CalcBool", "MidetorSVGImageGallery.Icons.CalcBool.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_polarline", "MidetorSVGImageGallery.Icons.charttype_polarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radararea", "MidetorSVGImageGallery.Icons.charttype_radararea.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("charttype_radarline", "MidetorSVGImageGallery.Icons.charttype_radarline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("deletedatasource", "MidetorSVGImageGallery.Icons.deletedatasource.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("enableclustering", "MidetorSVGImageGallery.Icons.enableclustering.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("ExportToXLSX", "MidetorSVGImageGallery.Icons.ExportToXLSX.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("first", "MidetorSVGImageGallery.Icons.first.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("last", "MidetorSVGImageGallery.Icons.last.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_blue", "MidetorSVGImageGallery.Icons.mapit_blue.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_green", "MidetorSVGImageGallery.Icons.mapit_green.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("mapit_yellow", "MidetorSVGImageGallery.Icons.mapit_yellow.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("multiplemasterfilter", "MidetorSVGImageGallery.Icons.multiplemasterfilter.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("next2", "MidetorSVGImageGallery.Icons.next2.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("prev", "MidetorSVGImageGallery.Icons.prev.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("sparklineline", "MidetorSVGImageGallery.Icons.sparklineline.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomin", "MidetorSVGImageGallery.Icons.zoomin.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("zoomout", "MidetorSVGImageGallery.Icons.zoomout.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("insertcombobox", "MidetorSVGImageGallery.Icons.insertcombobox.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("listbullets", "MidetorSVGImageGallery.Icons.listbullets.svg", "MidetorSVGImageGallery")
+        Me.svgImageLarge.Add("task", "MidetorSVGImageGallery.Icons.task.svg", "MidetorSVGImageGallery")
+        '
+        'rpMainMenu
+        '
+        Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgAktionen, Me.rpgSkonto, Me.rpgClose})
+        Me.rpMainMenu.Name = "rpMainMenu"
+        Me.rpMainMenu.Text = "Hauptmenu$"
+        '
+        'rpgAktionen
+        '
+        Me.rpgAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiBearbeiten)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichern)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiAbbrechen)
+        Me.rpgAktionen.Name = "rpgAktionen"
+        Me.rpgAktionen.Text = "Aktionen$"
+        '
+        'rpgSkonto
+        '
+        Me.rpgSkonto.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgSkonto.ItemLinks.Add(Me.btsiSkontoHolz)
+        Me.rpgSkonto.ItemLinks.Add(Me.btsiSkontoWaren)
+        Me.rpgSkonto.Name = "rpgSkonto"
+        Me.rpgSkonto.State = DevExpress.XtraBars.Ribbon.RibbonPageGroupState.Expanded
+        Me.rpgSkonto.Text = "Skonto$"
+        '
+        'rpgClose
+        '
+        Me.rpgClose.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+        Me.rpgClose.ItemLinks.Add(Me.bbiWeiter)
+        Me.rpgClose.Name = "rpgClose"
+        Me.rpgClose.Text = "Beenden$"
+        '
+        'gcSize
+        '
+        Me.gcSize.Controls.Add(Me.gcRechKopf_Frei)
+        Me.gcSize.Controls.Add(Me.gcSec)
+        Me.gcSize.Controls.Add(Me.gcMain)
+        Me.gcSize.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gcSize.Location = New System.Drawing.Point(0, 150)
+        Me.gcSize.Name = "gcSize"
+        Me.gcSize.ShowCaption = False
+        Me.gcSize.Size = New System.Drawing.Size(1040, 450)
+        Me.gcSize.TabIndex = 0
+        Me.gcSize.Text = "GroupControl1"
+        '
+        'gcRechKopf_Frei
+        '
+        Me.gcRechKopf_Frei.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uccFreiCheck3)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uccFreiCheck2)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uccFreiCheck1)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uchRelTable3)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uctFreiText3)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uchRelTable2)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uctFreiText2)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uchRelTable1)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucnFreiNum3)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucnFreiNum2)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucnFreiNum1)
+        Me.gcRechKopf_Frei.Controls.Add(Me.uctFreiText1)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucdFreiDatum3)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucdFreiDatum2)
+        Me.gcRechKopf_Frei.Controls.Add(Me.ucdFreiDatum1)
+        Me.gcRechKopf_Frei.Location = New System.Drawing.Point(5, 165)
+        Me.gcRechKopf_Frei.Name = "gcRechKopf_Frei"
+        Me.gcRechKopf_Frei.ShowCaption = False
+        Me.gcRechKopf_Frei.Size = New System.Drawing.Size(1030, 140)
+        Me.gcRechKopf_Frei.TabIndex = 6
+        Me.gcRechKopf_Frei.Text = "GroupControl1"
+        '
+        'uccFreiCheck3
+        '
+        Me.uccFreiCheck3.Location = New System.Drawing.Point(345, 110)
+        Me.uccFreiCheck3.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccFreiCheck3.Name = "uccFreiCheck3"
+        Me.uccFreiCheck3.Size = New System.Drawing.Size(340, 20)
+        Me.uccFreiCheck3.TabIndex = 21
+        Me.uccFreiCheck3.ValueCaption = "Freihäkchen3$"
+        '
+        'uccFreiCheck2
+        '
+        Me.uccFreiCheck2.Location = New System.Drawing.Point(345, 90)
+        Me.uccFreiCheck2.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccFreiCheck2.Name = "uccFreiCheck2"
+        Me.uccFreiCheck2.Size = New System.Drawing.Size(340, 20)
+        Me.uccFreiCheck2.TabIndex = 20
+        Me.uccFreiCheck2.ValueCaption = "Freihäkchen2$"
+        '
+        'uccFreiCheck1
+        '
+        Me.uccFreiCheck1.Location = New System.Drawing.Point(345, 70)
+        Me.uccFreiCheck1.Margin = New System.Windows.Forms.Padding(0)
+        Me.uccFreiCheck1.Name = "uccFreiCheck1"
+        Me.uccFreiCheck1.Size = New System.Drawing.Size(340, 20)
+        Me.uccFreiCheck1.TabIndex = 19
+        Me.uccFreiCheck1.ValueCaption = "Freihäkchen1$"
+        '
+        'uchRelTable3
+        '
+        Me.uchRelTable3.Location = New System.Drawing.Point(5, 110)
+        Me.uchRelTable3.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchRelTable3.Name = "uchRelTable3"
+        Me.uchRelTable3.Size = New System.Drawing.Size(340, 20)
+        Me.uchRelTable3.TabIndex = 18
+        Me.uchRelTable3.ValueCaption = "Reltable3$"
+        '
+        'uctFreiText3
+        '
+        Me.uctFreiText3.Location = New System.Drawing.Point(345, 45)
+        Me.uctFreiText3.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctFreiText3.Name = "uctFreiText3"
+        Me.uctFreiText3.Size = New System.Drawing.Size(340, 20)
+        Me.uctFreiText3.TabIndex = 12
+        Me.uctFreiText3.ValueCaption = "Freitext3$"
+        Me.uctFreiText3.ValueMaxLenght = 50
+        Me.uctFreiText3.ValueSizeLong = True
+        '
+        'uchRelTable2
+        '
+        Me.uchRelTable2.Location = New System.Drawing.Point(5, 90)
+        Me.uchRelTable2.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchRelTable2.Name = "uchRelTable2"
+        Me.uchRelTable2.Size = New System.Drawing.Size(340, 20)
+        Me.uchRelTable2.TabIndex = 17
+        Me.uchRelTable2.ValueCaption = "Reltable2$"
+        '
+        'uctFreiText2
+        '
+        Me.uctFreiText2.Location = New System.Drawing.Point(345, 25)
+        Me.uctFreiText2.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctFreiText2.Name = "uctFreiText2"
+        Me.uctFreiText2.Size = New System.Drawing.Size(340, 20)
+        Me.uctFreiText2.TabIndex = 11
+        Me.uctFreiText2.ValueCaption = "Freitext2$"
+        Me.uctFreiText2.ValueMaxLenght = 50
+        Me.uctFreiText2.ValueSizeLong = True
+        '
+        'uchRelTable1
+        '
+        Me.uchRelTable1.Location = New System.Drawing.Point(5, 70)
+        Me.uchRelTable1.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchRelTable1.Name = "uchRelTable1"
+        Me.uchRelTable1.Size = New System.Drawing.Size(340, 20)
+        Me.uchRelTable1.TabIndex = 16
+        Me.uchRelTable1.ValueCaption = "Reltable1$"
+        '
+        'ucnFreiNum3
+        '
+        Me.ucnFreiNum3.Location = New System.Drawing.Point(685, 45)
+        Me.ucnFreiNum3.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnFreiNum3.Name = "ucnFreiNum3"
+        Me.ucnFreiNum3.Size = New System.Drawing.Size(340, 20)
+        Me.ucnFreiNum3.TabIndex = 15
+        Me.ucnFreiNum3.ValueCaption = "Freinum3$"
+        Me.ucnFreiNum3.ValueDecimal = 2
+        Me.ucnFreiNum3.ValueMinus = True
+        '
+        'ucnFreiNum2
+        '
+        Me.ucnFreiNum2.Location = New System.Drawing.Point(685, 25)
+        Me.ucnFreiNum2.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnFreiNum2.Name = "ucnFreiNum2"
+        Me.ucnFreiNum2.Size = New System.Drawing.Size(340, 20)
+        Me.ucnFreiNum2.TabIndex = 14
+        Me.ucnFreiNum2.ValueCaption = "Freinum2$"
+        Me.ucnFreiNum2.ValueDecimal = 2
+        Me.ucnFreiNum2.ValueMinus = True
+        '
+        'ucnFreiNum1
+        '
+        Me.ucnFreiNum1.Location = New System.Drawing.Point(685, 5)
+        Me.ucnFreiNum1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnFreiNum1.Name = "ucnFreiNum1"
+        Me.ucnFreiNum1.Size = New System.Drawing.Size(340, 20)
+        Me.ucnFreiNum1.TabIndex = 13
+        Me.ucnFreiNum1.ValueCaption = "Freinum1$"
+        Me.ucnFreiNum1.ValueDecimal = 2
+        Me.ucnFreiNum1.ValueMinus = True
+        '
+        'uctFreiText1
+        '
+        Me.uctFreiText1.Location = New System.Drawing.Point(345, 5)
+        Me.uctFreiText1.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctFreiText1.Name = "uctFreiText1"
+        Me.uctFreiText1.Size = New System.Drawing.Size(340, 20)
+        Me.uctFreiText1.TabIndex = 10
+        Me.uctFreiText1.ValueCaption = "Freitext1$"
+        Me.uctFreiText1.ValueMaxLenght = 50
+        Me.uctFreiText1.ValueSizeLong = True
+        '
+        'ucdFreiDatum3
+        '
+        Me.ucdFreiDatum3.Location = New System.Drawing.Point(5, 45)
+        Me.ucdFreiDatum3.Name = "ucdFreiDatum3"
+        Me.ucdFreiDatum3.Size = New System.Drawing.Size(340, 20)
+        Me.ucdFreiDatum3.TabIndex = 9
+        Me.ucdFreiDatum3.Value = ""
+        Me.ucdFreiDatum3.ValueCaption = "Freidatum3$"
+        '
+        'ucdFreiDatum2
+        '
+        Me.ucdFreiDatum2.Location = New System.Drawing.Point(5, 25)
+        Me.ucdFreiDatum2.Name = "ucdFreiDatum2"
+        Me.ucdFreiDatum2.Size = New System.Drawing.Size(340, 20)
+        Me.ucdFreiDatum2.TabIndex = 8
+        Me.ucdFreiDatum2.Value = ""
+        Me.ucdFreiDatum2.ValueCaption = "Freidatum2$"
+        '
+        'ucdFreiDatum1
+        '
+        Me.ucdFreiDatum1.Location = New System.Drawing.Point(5, 5)
+        Me.ucdFreiDatum1.Name = "ucdFreiDatum1"
+        Me.ucdFreiDatum1.Size = New System.Drawing.Size(340, 20)
+        Me.ucdFreiDatum1.TabIndex = 7
+        Me.ucdFreiDatum1.Value = ""
+        Me.ucdFreiDatum1.ValueCaption = "Freidatum1$"
+        '
+        'gcSec
+        '
+        Me.gcSec.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcSec.Controls.Add(Me.uchZahlart)
+        Me.gcSec.Controls.Add(Me.uchGeschaeftsfall)
+        Me.gcSec.Controls.Add(Me.uctFrembBelegNR)
+        Me.gcSec.Controls.Add(Me.ucrBemerkungIntern)
+        Me.gcSec.Controls.Add(Me.ucrBemerkungExtern)
+        Me.gcSec.Controls.Add(Me.ucnNettoPreise)
+        Me.gcSec.Location = New System.Drawing.Point(5, 310)
+        Me.gcSec.Name = "gcSec"
+        Me.gcSec.ShowCaption = False
+        Me.gcSec.Size = New System.Drawing.Size(1029, 133)
+        Me.gcSec.TabIndex = 8
+        Me.gcSec.Text = "gcSec"
+        '
+        'uchZahlart
+        '
+        Me.uchZahlart.Location = New System.Drawing.Point(5, 25)
+        Me.uchZahlart.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchZahlart.Name = "uchZahlart"
+        Me.uchZahlart.Size = New System.Drawing.Size(340, 20)
+        Me.uchZahlart.TabIndex = 25
+        Me.uchZahlart.ValueCaption = "Zahlart$"
+        Me.uchZahlart.ValueRequired = True
+        '
+        'uchGeschaeftsfall
+        '
+        Me.uchGeschaeftsfall.Location = New System.Drawing.Point(685, 5)
+        Me.uchGeschaeftsfall.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchGeschaeftsfall.Name = "uchGeschaeftsfall"
+        Me.uchGeschaeftsfall.Size = New System.Drawing.Size(340, 20)
+        Me.uchGeschaeftsfall.TabIndex = 24
+        Me.uchGeschaeftsfall.ValueCaption = "Geschäftsfall$"
+        Me.uchGeschaeftsfall.ValueRequired = True
+        '
+        'uctFrembBelegNR
+        '
+        Me.uctFrembBelegNR.Location = New System.Drawing.Point(345, 5)
+        Me.uctFrembBelegNR.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctFrembBelegNR.Name = "uctFrembBelegNR"
+        Me.uctFrembBelegNR.Size = New System.Drawing.Size(340, 20)
+        Me.uctFrembBelegNR.TabIndex = 20
+        Me.uctFrembBelegNR.ValueCaption = "Fremdbeleg Nr$"
+        Me.uctFrembBelegNR.ValueMaxLenght = 25
+        Me.uctFrembBelegNR.ValueSizeLong = True
+        '
+        'ucrBemerkungIntern
+        '
+        Me.ucrBemerkungIntern.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ucrBemerkungIntern.Location = New System.Drawing.Point(345, 50)
+        Me.ucrBemerkungIntern.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucrBemerkungIntern.Name = "ucrBemerkungIntern"
+        Me.ucrBemerkungIntern.Size = New System.Drawing.Size(679, 72)
+        Me.ucrBemerkungIntern.TabIndex = 23
+        Me.ucrBemerkungIntern.ValueCaption = "Bemerkung intern$"
+        Me.ucrBemerkungIntern.ValueMaxLenght = 2000
+        '
+        'ucrBemerkungExtern
+        '
+        Me.ucrBemerkungExtern.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.ucrBemerkungExtern.Location = New System.Drawing.Point(5, 50)
+        Me.ucrBemerkungExtern.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucrBemerkungExtern.Name = "ucrBemerkungExtern"
+        Me.ucrBemerkungExtern.Size = New System.Drawing.Size(335, 72)
+        Me.ucrBemerkungExtern.TabIndex = 22
+        Me.ucrBemerkungExtern.ValueCaption = "Bemerkung extern$"
+        Me.ucrBemerkungExtern.ValueMaxLenght = 2000
+        '
+        'ucnNettoPreise
+        '
+        Me.ucnNettoPreise.Location = New System.Drawing.Point(5, 5)
+        Me.ucnNettoPreise.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnNettoPreise.Name = "ucnNettoPreise"
+        Me.ucnNettoPreise.Size = New System.Drawing.Size(170, 20)
+        Me.ucnNettoPreise.TabIndex = 19
+        Me.ucnNettoPreise.TabStop = False
+        Me.ucnNettoPreise.ValueCaption = "Netto preise$"
+        Me.ucnNettoPreise.ValueDecimal = 2
+        Me.ucnNettoPreise.ValueLock = True
+        Me.ucnNettoPreise.ValueLongVisible = False
+        Me.ucnNettoPreise.ValueSize = 14
+        '
+        'gcMain
+        '
+        Me.gcMain.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.gcMain.Controls.Add(Me.uchAuftrag_Kopf)
+        Me.gcMain.Controls.Add(Me.ucdDatumBis)
+        Me.gcMain.Controls.Add(Me.ucdDatumVon)
+        Me.gcMain.Controls.Add(Me.uchStatus)
+        Me.gcMain.Controls.Add(Me.LabelControl2)
+        Me.gcMain.Controls.Add(Me.LabelControl1)
+        Me.gcMain.Controls.Add(Me.ucnSkonto2)
+        Me.gcMain.Controls.Add(Me.ucnSkonto1)
+        Me.gcMain.Controls.Add(Me.uchNettoBrutto)
+        Me.gcMain.Controls.Add(Me.uchKatPreise)
+        Me.gcMain.Controls.Add(Me.uchLieferart)
+        Me.gcMain.Controls.Add(Me.uchACL)
+        Me.gcMain.Controls.Add(Me.ucdLeistBring)
+        Me.gcMain.Controls.Add(Me.ucnSkontoTage2)
+        Me.gcMain.Controls.Add(Me.ucnSkontoTage1)
+        Me.gcMain.Controls.Add(Me.ucnNettoTage)
+        Me.gcMain.Controls.Add(Me.ucdDatumSkonto2)
+        Me.gcMain.Controls.Add(Me.uchRechnungsart)
+        Me.gcMain.Controls.Add(Me.uctNummer)
+        Me.gcMain.Controls.Add(Me.ucdDatumSkonto1)
+        Me.gcMain.Controls.Add(Me.ucdDatumLiefer)
+        Me.gcMain.Controls.Add(Me.ucdDatumNetto)
+        Me.gcMain.Controls.Add(Me.ucdDatumRech)
+        Me.gcMain.Location = New System.Drawing.Point(5, 5)
+        Me.gcMain.Name = "gcMain"
+        Me.gcMain.ShowCaption = False
+        Me.gcMain.Size = New System.Drawing.Size(1030, 155)
+        Me.gcMain.TabIndex = 5
+        '
+        'uchAuftrag_Kopf
+        '
+        Me.uchAuftrag_Kopf.Location = New System.Drawing.Point(5, 125)
+        Me.uchAuftrag_Kopf.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchAuftrag_Kopf.Name = "uchAuftrag_Kopf"
+        Me.uchAuftrag_Kopf.Size = New System.Drawing.Size(340, 20)
+        Me.uchAuftrag_Kopf.TabIndex = 6
+        Me.uchAuftrag_Kopf.ValueCaption = "AuftragKopf$"
+        Me.uchAuftrag_Kopf.valueDataTableSQL = Nothing
+        Me.uchAuftrag_Kopf.ValueModel = Nothing
+        '
+        'ucdDatumBis
+        '
+        Me.ucdDatumBis.Location = New System.Drawing.Point(5, 65)
+        Me.ucdDatumBis.Name = "ucdDatumBis"
+        Me.ucdDatumBis.Size = New System.Drawing.Size(340, 20)
+        Me.ucdDatumBis.TabIndex = 3
+        Me.ucdDatumBis.Value = ""
+        Me.ucdDatumBis.ValueCaption = "Ggültig bis$"
+        '
+        'ucdDatumVon
+        '
+        Me.ucdDatumVon.Location = New System.Drawing.Point(5, 45)
+        Me.ucdDatumVon.Name = "ucdDatumVon"
+        Me.ucdDatumVon.Size = New System.Drawing.Size(340, 20)
+        Me.ucdDatumVon.TabIndex = 2
+        Me.ucdDatumVon.Value = ""
+        Me.ucdDatumVon.ValueCaption = "Ggültig von$"
+        '
+        'uchStatus
+        '
+        Me.uchStatus.Location = New System.Drawing.Point(5, 25)
+        Me.uchStatus.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchStatus.Name = "uchStatus"
+        Me.uchStatus.Size = New System.Drawing.Size(340, 20)
+        Me.uchStatus.TabIndex = 1
+        Me.uchStatus.ValueCaption = "Status$"
+        Me.uchStatus.ValueRequired = True
+        '
+        'LabelControl2
+        '
+        Me.LabelControl2.Location = New System.Drawing.Point(655, 50)
+        Me.LabelControl2.Name = "LabelControl2"
+        Me.LabelControl2.Size = New System.Drawing.Size(11, 13)
+        Me.LabelControl2.TabIndex = 27
+        Me.LabelControl2.Text = "%"
+        '
+        'LabelControl1
+        '
+        Me.LabelControl1.Location = New System.Drawing.Point(655, 30)
+        Me.LabelControl1.Name = "LabelControl1"
+        Me.LabelControl1.Size = New System.Drawing.Size(11, 13)
+        Me.LabelControl1.TabIndex = 26
+        Me.LabelControl1.Text = "%"
+        '
+        'ucnSkonto2
+        '
+        Me.ucnSkonto2.Location = New System.Drawing.Point(585, 45)
+        Me.ucnSkonto2.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnSkonto2.Name = "ucnSkonto2"
+        Me.ucnSkonto2.Size = New System.Drawing.Size(70, 20)
+        Me.ucnSkonto2.TabIndex = 14
+        Me.ucnSkonto2.TabStop = False
+        Me.ucnSkonto2.ValueCaption = "Skonto % 2$"
+        Me.ucnSkonto2.ValueCaptionVisible = False
+        Me.ucnSkonto2.ValueDecimal = 1
+        Me.ucnSkonto2.ValueLock = True
+        Me.ucnSkonto2.ValueLongVisible = False
+        Me.ucnSkonto2.ValueSize = 3
+        Me.ucnSkonto2.ValueWidth = 70
+        '
+        'ucnSkonto1
+        '
+        Me.ucnSkonto1.Location = New System.Drawing.Point(585, 25)
+        Me.ucnSkonto1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnSkonto1.Name = "ucnSkonto1"
+        Me.ucnSkonto1.Size = New System.Drawing.Size(70, 20)
+        Me.ucnSkonto1.TabIndex = 11
+        Me.ucnSkonto1.TabStop = False
+        Me.ucnSkonto1.ValueCaption = "Skonto % 1$"
+        Me.ucnSkonto1.ValueCaptionVisible = False
+        Me.ucnSkonto1.ValueDecimal = 1
+        Me.ucnSkonto1.ValueLock = True
+        Me.ucnSkonto1.ValueLongVisible = False
+        Me.ucnSkonto1.ValueSize = 3
+        Me.ucnSkonto1.ValueWidth = 70
+        '
+        'uchNettoBrutto
+        '
+        Me.uchNettoBrutto.Location = New System.Drawing.Point(345, 85)
+        Me.uchNettoBrutto.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchNettoBrutto.Name = "uchNettoBrutto"
+        Me.uchNettoBrutto.Size = New System.Drawing.Size(340, 20)
+        Me.uchNettoBrutto.TabIndex = 16
+        Me.uchNettoBrutto.ValueCaption = "Netto/Brutto$"
+        Me.uchNettoBrutto.ValueRequired = True
+        '
+        'uchKatPreise
+        '
+        Me.uchKatPreise.Location = New System.Drawing.Point(345, 65)
+        Me.uchKatPreise.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchKatPreise.Name = "uchKatPreise"
+        Me.uchKatPreise.Size = New System.Drawing.Size(340, 20)
+        Me.uchKatPreise.TabIndex = 15
+        Me.uchKatPreise.ValueCaption = "Kat.Preise$"
+        '
+        'uchLieferart
+        '
+        Me.uchLieferart.Location = New System.Drawing.Point(685, 5)
+        Me.uchLieferart.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchLieferart.Name = "uchLieferart"
+        Me.uchLieferart.Size = New System.Drawing.Size(340, 20)
+        Me.uchLieferart.TabIndex = 17
+        Me.uchLieferart.ValueCaption = "Lieferart$"
+        '
+        'uchACL
+        '
+        Me.uchACL.Location = New System.Drawing.Point(685, 65)
+        Me.uchACL.Margin = New System.Windows.Forms.Padding(1)
+        Me.uchACL.Name = "uchACL"
+        Me.uchACL.Size = New System.Drawing.Size(340, 20)
+        Me.uchACL.TabIndex = 20
+        Me.uchACL.TabStop = False
+        Me.uchACL.ValueCaption = "Org. Einheit$"
+        Me.uchACL.valueDataTableSQL = Nothing
+        Me.uchACL.ValueLock = True
+        Me.uchACL.ValueModel = Nothing
+        Me.uchACL.ValueRequired = True
+        '
+        'ucdLeistBring
+        '
+        Me.ucdLeistBring.Location = New System.Drawing.Point(685, 45)
+        Me.ucdLeistBring.Name = "ucdLeistBring"
+        Me.ucdLeistBring.Size = New System.Drawing.Size(340, 20)
+        Me.ucdLeistBring.TabIndex = 19
+        Me.ucdLeistBring.Value = ""
+        Me.ucdLeistBring.ValueCaption = "Leistungserbringung$"
+        '
+        'ucnSkontoTage2
+        '
+        Me.ucnSkontoTage2.Location = New System.Drawing.Point(345, 45)
+        Me.ucnSkontoTage2.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnSkontoTage2.Name = "ucnSkontoTage2"
+        Me.ucnSkontoTage2.Size = New System.Drawing.Size(170, 20)
+        Me.ucnSkontoTage2.TabIndex = 12
+        Me.ucnSkontoTage2.ValueCaption = "Skontotage 2$"
+        Me.ucnSkontoTage2.ValueLongVisible = False
+        Me.ucnSkontoTage2.ValueSize = 3
+        '
+        'ucnSkontoTage1
+        '
+        Me.ucnSkontoTage1.Location = New System.Drawing.Point(345, 25)
+        Me.ucnSkontoTage1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnSkontoTage1.Name = "ucnSkontoTage1"
+        Me.ucnSkontoTage1.Size = New System.Drawing.Size(170, 20)
+        Me.ucnSkontoTage1.TabIndex = 9
+        Me.ucnSkontoTage1.ValueCaption = "Skontotage 1$"
+        Me.ucnSkontoTage1.ValueLongVisible = False
+        Me.ucnSkontoTage1.ValueSize = 3
+        '
+        'ucnNettoTage
+        '
+        Me.ucnNettoTage.Location = New System.Drawing.Point(345, 5)
+        Me.ucnNettoTage.Margin = New System.Windows.Forms.Padding(0)
+        Me.ucnNettoTage.Name = "ucnNettoTage"
+        Me.ucnNettoTage.Size = New System.Drawing.Size(170, 20)
+        Me.ucnNettoTage.TabIndex = 7
+        Me.ucnNettoTage.ValueCaption = "Nettotage$"
+        Me.ucnNettoTage.ValueLongVisible = False
+        Me.ucnNettoTage.ValueSize = 3
+        '
+        'ucdDatumSkonto2
+        '
+        Me.ucdDatumSkonto2.Location = New System.Drawing.Point(515, 45)
+        Me.ucdDatumSkonto2.Name = "ucdDatumSkonto2"
+        Me.ucdDatumSkonto2.Size = New System.Drawing.Size(70, 20)
+        Me.ucdDatumSkonto2.TabIndex = 13
+        Me.ucdDatumSkonto2.TabStop = False
+        Me.ucdDatumSkonto2.Value = ""
+        Me.ucdDatumSkonto2.ValueCaption = "Skontodatum1$"
+        Me.ucdDatumSkonto2.ValueCaptionVisible = False
+        Me.ucdDatumSkonto2.ValueLock = True
+        Me.ucdDatumSkonto2.ValueLongVisible = False
+        Me.ucdDatumSkonto2.ValueWidth = 70
+        '
+        'uchRechnungsart
+        '
+        Me.uchRechnungsart.Location = New System.Drawing.Point(5, 85)
+        Me.uchRechnungsart.Margin = New System.Windows.Forms.Padding(0)
+        Me.uchRechnungsart.Name = "uchRechnungsart"
+        Me.uchRechnungsart.Size = New System.Drawing.Size(340, 20)
+        Me.uchRechnungsart.TabIndex = 4
+        Me.uchRechnungsart.ValueCaption = "Angebotsart$"
+        '
+        'uctNummer
+        '
+        Me.uctNummer.Location = New System.Drawing.Point(5, 5)
+        Me.uctNummer.Margin = New System.Windows.Forms.Padding(0)
+        Me.uctNummer.Name = "uctNummer"
+        Me.uctNummer.Size = New System.Drawing.Size(340, 20)
+        Me.uctNummer.TabIndex = 0
+        Me.uctNummer.TabStop = False
+        Me.uctNummer.ValueCaption = "Nummer$"
+        Me.uctNummer.ValueLock = True
+        Me.uctNummer.ValueMaxLenght = 20
+        Me.uctNummer.ValueRequired = True
+        Me.uctNummer.ValueSizeLong = True
+        '
+        'ucdDatumSkonto1
+        '
+        Me.ucdDatumSkonto1.Location = New System.Drawing.Point(515, 25)
+        Me.ucdDatumSkonto1.Name = "ucdDatumSkonto1"
+        Me.ucdDatumSkonto1.Size = New System.Drawing.Size(70, 20)
+        Me.ucdDatumSkonto1.TabIndex = 10
+        Me.ucdDatumSkonto1.TabStop = False
+        Me.ucdDatumSkonto1.Value = ""
+        Me.ucdDatumSkonto1.ValueCaption = "Skontodatum1$"
+        Me.ucdDatumSkonto1.ValueCaptionVisible = False
+        Me.ucdDatumSkonto1.ValueLock = True
+        Me.ucdDatumSkonto1.ValueLongVisible = False
+        Me.ucdDatumSkonto1.ValueWidth = 70
+        '
+        'ucdDatumLiefer
+        '
+        Me.ucdDatumLiefer.Location = New System.Drawing.Point(685, 25)
+        Me.ucdDatumLiefer.Name = "ucdDatumLiefer"
+        Me.ucdDatumLiefer.Size = New System.Drawing.Size(340, 20)
+        Me.ucdDatumLiefer.TabIndex = 18
+        Me.ucdDatumLiefer.Value = ""
+        Me.ucdDatumLiefer.ValueCaption = "Lieferdatum$"
+        '
+        'ucdDatumNetto
+        '
+        Me.ucdDatumNetto.Location = New System.Drawing.Point(515, 5)
+        Me.ucdDatumNetto.Name = "ucdDatumNetto"
+        Me.ucdDatumNetto.Size = New System.Drawing.Size(70, 20)
+        Me.ucdDatumNetto.TabIndex = 8
+        Me.ucdDatumNetto.TabStop = False
+        Me.ucdDatumNetto.Value = ""
+        Me.ucdDatumNetto.ValueCaption = "Nettodatum$"
+        Me.ucdDatumNetto.ValueCaptionVisible = False
+        Me.ucdDatumNetto.ValueLock = True
+        Me.ucdDatumNetto.ValueLongVisible = False
+        Me.ucdDatumNetto.ValueWidth = 70
+        '
+        'ucdDatumRech
+        '
+        Me.ucdDatumRech.Location = New System.Drawing.Point(5, 105)
+        Me.ucdDatumRech.Name = "ucdDatumRech"
+        Me.ucdDatumRech.Size = New System.Drawing.Size(340, 20)
+        Me.ucdDatumRech.TabIndex = 5
+        Me.ucdDatumRech.Value = ""
+        Me.ucdDatumRech.ValueCaption = "Angebotsdatum$"
+        Me.ucdDatumRech.ValueRequired = True
+        '
+        'ucAngebotKopf_edit
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.gcSize)
+        Me.Controls.Add(Me.rcKop_edit)
+        Me.MinimumSize = New System.Drawing.Size(1050, 600)
+        Me.Name = "ucAngebotKopf_edit"
+        Me.Padding = New System.Windows.Forms.Padding(0, 0, 10, 0)
+        Me.Size = New System.Drawing.Size(1050, 600)
+        CType(Me.rcKop_edit, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.badcKopfx, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageSmall, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.svgImageLarge, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gcSize, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcSize.ResumeLayout(False)
+        CType(Me.gcRechKopf_Frei, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcRechKopf_Frei.ResumeLayout(False)
+        CType(Me.gcSec, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcSec.ResumeLayout(False)
+        CType(Me.gcMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gcMain.ResumeLayout(False)
+        Me.gcMain.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

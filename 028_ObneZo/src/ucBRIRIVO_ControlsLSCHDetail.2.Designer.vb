@@ -1,0 +1,49 @@
+Partial Class ucBRIRIVO_ControlsLSCHDetail
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents gcLieferdata As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvLieferdaten As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtcDetailData As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpDetailData As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcDetailControls As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uctDetailProjNr As ObraBex.ucText
+    Friend WithEvents ucnDetailLager As ObraBex.ucNumber
+    Friend WithEvents ucrDetailBemerkung As ObraBex.ucRTF
+    Friend WithEvents uctDetailLagerNr As ObraBex.ucText
+    Friend WithEvents ucnDetailStuck As ObraBex.ucNumber
+    Friend WithEvents ucnDetailOrder As ObraBex.ucNumber
+    Friend WithEvents uchDetailAuftrag As ObraBex.ucHelp
+    Friend WithEvents uchDetailHolzsorte As ObraBex.ucHelp
+    Friend WithEvents ucnDetailMenge As ObraBex.ucNumber
+    Friend WithEvents uchDetailHolzart As ObraBex.ucHelp
+    Friend WithEvents uchDetailME As ObraBex.ucHelp
+    Friend WithEvents uctDetailTransportmittelNr As ObraBex.ucText
+    Friend WithEvents uchDetailTransportmittel As ObraBex.ucHelp
+    Friend WithEvents xtpDetailVermarktung As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcVermData As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvVermData As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents riceKunde As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents riceVertrag As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents xtpDetailQuasator As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcDetailQuasator As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchGemarkung As ObraBex.ucHelp
+    Friend WithEvents uchQuasator As ObraBex.ucHelp
+    Friend WithEvents uchKalamitat As ObraBex.ucHelp
+    Friend WithEvents uchNA As ObraBex.ucHelp
+    Friend WithEvents xtpDetailFreiControls As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcDetailFreiControls As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucnFreiNum5 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents uchRelTable5 As ObraBex.ucHelp
+    Friend WithEvents uctFreiText5 As ObraBex.ucText
+    Friend WithEvents uchRelTable4 As ObraBex.ucHelp
+    Friend WithEvents uctFreiText4 As ObraBex.ucText
+    Friend WithEvents uchRelTable3 As ObraBex.ucHelp
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5 As ObraBex.ucDate
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents uchRelTable1 As ObraBex.ucHelp
+End Class

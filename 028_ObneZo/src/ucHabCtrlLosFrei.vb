@@ -1,0 +1,6 @@
+''' <summary>
+''' All fifteen field editors and their layout come from InitializeComponent.
+''' </summary>
+Public Class ucHabCtrlLosFrei
+
+End Class

@@ -1,0 +1,39 @@
+Partial Class ucHabHDS
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Private WithEvents uchGemarkung As ObraBex.WfpHelpEdit
+    Private WithEvents uchQuasator As ObraBex.WfpHelpEdit
+    Private WithEvents uchKalamitat As ObraBex.WfpHelpEdit
+    Private WithEvents uchNA As ObraBex.WfpHelpEdit
+    Private WithEvents ucnZopfdurchmesser As ObraBex.WfpNumberEdit
+    Private WithEvents ucnSchale_Netto As ObraBex.WfpNumberEdit
+    Private WithEvents ucnSchale_Brutto As ObraBex.WfpNumberEdit
+    Private WithEvents ucnLKW_Tara As ObraBex.WfpNumberEdit
+    Private WithEvents ucnLKW_Brutto As ObraBex.WfpNumberEdit
+    Private WithEvents ucRTFBemerkungHab As ObraBex.WfpRtfEdit
+    Private WithEvents uchKostentragerHab As ObraBex.WfpHelpEdit
+    Private WithEvents uchProjektHab As ObraBex.WfpHelpEdit
+    Private WithEvents uchAuftrag_Kopf As ObraBex.WfpHelpEdit
+    Private WithEvents uchObrinoMassnahme As ObraBex.WfpHelpEdit
+    Private WithEvents uchErlossGruppeHab As ObraBex.WfpHelpEdit
+    Private WithEvents uchBetriebsNrHab As ObraBex.WfpHelpEdit
+    Private WithEvents uccFreiBit5Hab As ObraBex.WfpCheckEdit
+    Private WithEvents uccFreiBit4Hab As ObraBex.WfpCheckEdit
+    Private WithEvents uccFreiBit3Hab As ObraBex.WfpCheckEdit
+    Private WithEvents uccFreiBit2Hab As ObraBex.WfpCheckEdit
+    Private WithEvents uccFreiBit1Hab As ObraBex.WfpCheckEdit
+    Private WithEvents ucnFreiNum5Hab As ObraBex.WfpNumberEdit
+    Private WithEvents ucnFreiNum4Hab As ObraBex.WfpNumberEdit
+    Private WithEvents ucnFreiNum3Hab As ObraBex.WfpNumberEdit
+    Private WithEvents ucnFreiNum2Hab As ObraBex.WfpNumberEdit
+    Private WithEvents ucnFreiNum1Hab As ObraBex.WfpNumberEdit
+    Private WithEvents ucdFreiDatum5Hab As ObraBex.WfpDateEdit
+    Private WithEvents ucdFreiDatum4Hab As ObraBex.WfpDateEdit
+    Private WithEvents ucdFreiDatum3Hab As ObraBex.WfpDateEdit
+    Private WithEvents ucdFreiDatum2Hab As ObraBex.WfpDateEdit
+    Private WithEvents ucdFreiDatum1Hab As ObraBex.WfpDateEdit
+    Private WithEvents uctFreiText5Hab As ObraBex.WfpTextEdit
+    Private WithEvents uctFreiText4Hab As ObraBex.WfpTextEdit
+    Private WithEvents uctFreiText3Hab As ObraBex.WfpTextEdit
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class ucHabTabHabdaten
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents bbiFolgeFelder As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiPreiskalkulation As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLosNeubildung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAuftrag As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiLieferschein As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiVersandMailDruck As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiHabZertAdd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiHabZertDelete As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiCIM As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEUDR_Add As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiEUDR_Del As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiNHholzBuchen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAktualisieren As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgView As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgZertifizierung As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgEUDR As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgDokumenten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgHABArten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgRechDefault As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgAuftrag As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgInfo As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpWeitereFunktionen As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgEinzelstammverfolgung As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpExport As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgExport As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgVersandmodul As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcHabdaten As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabdaten As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtcHabdaten As JalviVia.MyTabControl
+    Friend WithEvents xtpHab As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpHolzDoc As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpHabZert As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcHabZertVK As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabZertVK As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gcHabZertEK As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvHabZertEK As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtpEUDR As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcEUDR_EK As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucEudrDataEK As CalneRio.ucEUDRGrid
+    Friend WithEvents ucHDS As ucHabHDS
+    Friend WithEvents sccHab As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents ucDocHDS As ucHabDokument
+End Class

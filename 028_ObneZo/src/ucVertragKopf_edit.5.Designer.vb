@@ -1,0 +1,55 @@
+Partial Class ucVertragKopf_edit
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents rcVertragKopf_edit As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents badcKopfx As DevExpress.XtraBars.BarAndDockingController
+    Friend WithEvents bbiBearbeiten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiSpeichern As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiAbbrechen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uctNummer As ObraBex.ucText
+    Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucdVertragsdatum As ObraBex.ucDate
+    Friend WithEvents ucdDatumLieferBis As ObraBex.ucDate
+    Friend WithEvents ucdDatumLieferVon As ObraBex.ucDate
+    Friend WithEvents gcSecondary As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents ucrBemerkungIntern As ObraBex.ucRTF
+    Friend WithEvents ucrBemerkungExtern As ObraBex.ucRTF
+    Friend WithEvents uchRechnungsart As ObraBex.ucHelp
+    Friend WithEvents gcRechKopf_Frei As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uctFreiText3 As ObraBex.ucText
+    Friend WithEvents uctFreiText2 As ObraBex.ucText
+    Friend WithEvents ucnFreiNum3 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum2 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum1 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText1 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum3 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum2 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum1 As ObraBex.ucDate
+    Friend WithEvents gcRechKopf_Rel As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchRelTable3 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable2 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable1 As ObraBex.ucHelp
+    Friend WithEvents ucnSkonto2 As ObraBex.ucNumber
+    Friend WithEvents ucnSkonto1 As ObraBex.ucNumber
+    Friend WithEvents ucnSkontoTage2 As ObraBex.ucNumber
+    Friend WithEvents ucnSkontoTage1 As ObraBex.ucNumber
+    Friend WithEvents ucnNettoTage As ObraBex.ucNumber
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bbiWeiter As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uchAdrAnsprechWB As ObraBex.ucHelp
+    Friend WithEvents uchAdrAnsprechKU As ObraBex.ucHelp
+    Friend WithEvents uchHabart As ObraBex.ucHelp
+    Friend WithEvents uchLieferart As ObraBex.ucHelp
+    Friend WithEvents gcErfullungsort As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents uchBundeslandES As ObraBex.ucHelp
+    Friend WithEvents uchLagerplatzES As ObraBex.ucHelp
+    Friend WithEvents uchNationenES As ObraBex.ucHelp
+    Friend WithEvents uctORTES As ObraBex.ucText
+    Friend WithEvents uctPLZES As ObraBex.ucText
+End Class

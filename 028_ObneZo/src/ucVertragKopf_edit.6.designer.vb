@@ -1,0 +1,52 @@
+Partial Class ucVertragKopf_edit
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents uchAdressES As ObraBex.ucHelp
+    Friend WithEvents uctGeoLatES As ObraBex.ucText
+    Friend WithEvents uctGeoLongES As ObraBex.ucText
+    Friend WithEvents uctGeoPositionLongES As ObraBex.ucText
+    Friend WithEvents uctGeoPositionLatES As ObraBex.ucText
+    Friend WithEvents xtcVertragData As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpBemerkung As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents xtpKopfDoc As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents sccKopfDoc As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gcKopfDoc As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvKopfDoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents peKopfDoc As DevExpress.XtraEditors.PictureEdit
+    Friend WithEvents uchErfullungsort As ObraBex.ucHelp
+    Friend WithEvents bbiDocNeu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDocOpen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDocLoschen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgDokumenten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents bbiKoordinaten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents uctVertragNrExt As ObraBex.ucText
+    Friend WithEvents uchACLorg As ObraBex.ucHelp
+    Friend WithEvents bbiDocUp As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDocDown As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents uchWahrung As ObraBex.ucHelp
+    Friend WithEvents xtcMain As JalviVia.MyTabControl
+    Friend WithEvents xtpKopf As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpBahn As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents lcGrid As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents ucBahnEmpfangs As ucVertragBahnGrid
+    Friend WithEvents ucBahnVia As ucVertragBahnGrid
+    Friend WithEvents ucBahnVersand As ucVertragBahnGrid
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lciBahnVersand As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciBahnVia As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lciBahnEmpfangs As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ucnNettoTageLong As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ucnKurs As ObraBex.ucNumber
+    Friend WithEvents uchRelTable5 As ObraBex.ucHelp
+    Friend WithEvents uchRelTable4 As ObraBex.ucHelp
+    Friend WithEvents ucnFreiNum5 As ObraBex.ucNumber
+    Friend WithEvents ucnFreiNum4 As ObraBex.ucNumber
+    Friend WithEvents uctFreiText5 As ObraBex.ucText
+    Friend WithEvents uctFreiText4 As ObraBex.ucText
+    Friend WithEvents ucdFreiDatum5 As ObraBex.ucDate
+    Friend WithEvents ucdFreiDatum4 As ObraBex.ucDate
+    Friend WithEvents uccFreiBit5 As ObraBex.ucCheckbox
+End Class

@@ -1,0 +1,5 @@
+Partial Class ucVertragPreis_edit
+    Inherits ObneZo.ucBaseVertragPreis_Edit
+
+    Private WithEvents badcPreis As DevExpress.XtraBars.BarAndDockingController
+End Class

@@ -1,0 +1,871 @@
+#Region "Imports"
+
+Imports DevExpress.Data.NetCompatibility.Extensions
+Imports DevExpress.Utils
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraReports.UI
+Imports DevExpress.XtraRichEdit
+Imports DevExpress.XtraRichEdit.Menu
+Imports DevExpress.XtraRichEdit.Model
+Imports DevExpress.XtraRichEdit.UI
+Imports DevExpress.XtraPrinting
+Imports DevExpress.Utils.Drawing
+Imports System.Drawing
+Imports DevExpress.XtraRichEdit.Commands
+Imports DevExpress.XtraRichEdit.Layout
+Imports DevExpress.XtraBars.MdiTabbedPaint
+Imports DevExpress.XtraBars.Ribbon
+Imports DevExpress.XtraRichEdit.Import.OpenXml
+#End Region ' Imports
+
+Partial Public Class ucVertragZusTextRTF_edit
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponentPart2()
+        Dim Item1Group1 As DevExpress.XtraBars.Ribbon.GalleryItemGroup = New DevExpress.XtraBars.Ribbon.GalleryItemGroup()
+        Dim ReduceOperation1 As DevExpress.XtraBars.Ribbon.ReduceOperation = New DevExpress.XtraBars.Ribbon.ReduceOperation()
+        '
+        'InsertPictureItem1
+        '
+        Me.InsertPictureItem1.Id = 69
+        Me.InsertPictureItem1.Name = "InsertPictureItem1"
+        '
+        'InsertFloatingPictureItem1
+        '
+        Me.InsertFloatingPictureItem1.Id = 70
+        Me.InsertFloatingPictureItem1.Name = "InsertFloatingPictureItem1"
+        '
+        'InsertBookmarkItem1
+        '
+        Me.InsertBookmarkItem1.Id = 71
+        Me.InsertBookmarkItem1.Name = "InsertBookmarkItem1"
+        '
+        'InsertHyperlinkItem1
+        '
+        Me.InsertHyperlinkItem1.Id = 72
+        Me.InsertHyperlinkItem1.Name = "InsertHyperlinkItem1"
+        '
+        'EditPageHeaderItem1
+        '
+        Me.EditPageHeaderItem1.Id = 73
+        Me.EditPageHeaderItem1.Name = "EditPageHeaderItem1"
+        '
+        'EditPageFooterItem1
+        '
+        Me.EditPageFooterItem1.Id = 74
+        Me.EditPageFooterItem1.Name = "EditPageFooterItem1"
+        '
+        'InsertPageNumberItem1
+        '
+        Me.InsertPageNumberItem1.Id = 75
+        Me.InsertPageNumberItem1.Name = "InsertPageNumberItem1"
+        '
+        'InsertPageCountItem1
+        '
+        Me.InsertPageCountItem1.Id = 76
+        Me.InsertPageCountItem1.Name = "InsertPageCountItem1"
+        '
+        'InsertTextBoxItem1
+        '
+        Me.InsertTextBoxItem1.Id = 77
+        Me.InsertTextBoxItem1.Name = "InsertTextBoxItem1"
+        '
+        'InsertSymbolItem1
+        '
+        Me.InsertSymbolItem1.Id = 78
+        Me.InsertSymbolItem1.Name = "InsertSymbolItem1"
+        '
+        'ChangeSectionPageMarginsItem1
+        '
+        Me.ChangeSectionPageMarginsItem1.Id = 79
+        Me.ChangeSectionPageMarginsItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SetNormalSectionPageMarginsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetNarrowSectionPageMarginsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetModerateSectionPageMarginsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetWideSectionPageMarginsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ShowPageMarginsSetupFormItem1, True)})
+        Me.ChangeSectionPageMarginsItem1.Name = "ChangeSectionPageMarginsItem1"
+        '
+        'SetNormalSectionPageMarginsItem1
+        '
+        Me.SetNormalSectionPageMarginsItem1.Id = 80
+        Me.SetNormalSectionPageMarginsItem1.Name = "SetNormalSectionPageMarginsItem1"
+        '
+        'SetNarrowSectionPageMarginsItem1
+        '
+        Me.SetNarrowSectionPageMarginsItem1.Id = 81
+        Me.SetNarrowSectionPageMarginsItem1.Name = "SetNarrowSectionPageMarginsItem1"
+        '
+        'SetModerateSectionPageMarginsItem1
+        '
+        Me.SetModerateSectionPageMarginsItem1.Id = 82
+        Me.SetModerateSectionPageMarginsItem1.Name = "SetModerateSectionPageMarginsItem1"
+        '
+        'SetWideSectionPageMarginsItem1
+        '
+        Me.SetWideSectionPageMarginsItem1.Id = 83
+        Me.SetWideSectionPageMarginsItem1.Name = "SetWideSectionPageMarginsItem1"
+        '
+        'ShowPageMarginsSetupFormItem1
+        '
+        Me.ShowPageMarginsSetupFormItem1.Id = 84
+        Me.ShowPageMarginsSetupFormItem1.Name = "ShowPageMarginsSetupFormItem1"
+        '
+        'ChangeSectionPageOrientationItem1
+        '
+        Me.ChangeSectionPageOrientationItem1.Id = 85
+        Me.ChangeSectionPageOrientationItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SetPortraitPageOrientationItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetLandscapePageOrientationItem1)})
+        Me.ChangeSectionPageOrientationItem1.Name = "ChangeSectionPageOrientationItem1"
+        '
+        'SetPortraitPageOrientationItem1
+        '
+        Me.SetPortraitPageOrientationItem1.Id = 86
+        Me.SetPortraitPageOrientationItem1.Name = "SetPortraitPageOrientationItem1"
+        '
+        'SetLandscapePageOrientationItem1
+        '
+        Me.SetLandscapePageOrientationItem1.Id = 87
+        Me.SetLandscapePageOrientationItem1.Name = "SetLandscapePageOrientationItem1"
+        '
+        'ChangeSectionPaperKindItem1
+        '
+        Me.ChangeSectionPaperKindItem1.Id = 88
+        Me.ChangeSectionPaperKindItem1.Name = "ChangeSectionPaperKindItem1"
+        '
+        'ChangeSectionColumnsItem1
+        '
+        Me.ChangeSectionColumnsItem1.Id = 89
+        Me.ChangeSectionColumnsItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionOneColumnItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionTwoColumnsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionThreeColumnsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ShowColumnsSetupFormItem1, True)})
+        Me.ChangeSectionColumnsItem1.Name = "ChangeSectionColumnsItem1"
+        '
+        'SetSectionOneColumnItem1
+        '
+        Me.SetSectionOneColumnItem1.Id = 90
+        Me.SetSectionOneColumnItem1.Name = "SetSectionOneColumnItem1"
+        '
+        'SetSectionTwoColumnsItem1
+        '
+        Me.SetSectionTwoColumnsItem1.Id = 91
+        Me.SetSectionTwoColumnsItem1.Name = "SetSectionTwoColumnsItem1"
+        '
+        'SetSectionThreeColumnsItem1
+        '
+        Me.SetSectionThreeColumnsItem1.Id = 92
+        Me.SetSectionThreeColumnsItem1.Name = "SetSectionThreeColumnsItem1"
+        '
+        'ShowColumnsSetupFormItem1
+        '
+        Me.ShowColumnsSetupFormItem1.Id = 93
+        Me.ShowColumnsSetupFormItem1.Name = "ShowColumnsSetupFormItem1"
+        '
+        'InsertBreakItem1
+        '
+        Me.InsertBreakItem1.Id = 94
+        Me.InsertBreakItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(DevExpress.XtraBars.BarLinkUserDefines.KeyTip, Me.InsertPageBreakItem1, "", False, True, True, 0, Nothing, DevExpress.XtraBars.BarItemPaintStyle.Standard, "B", ""), New DevExpress.XtraBars.LinkPersistInfo(Me.InsertColumnBreakItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.InsertSectionBreakNextPageItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.InsertSectionBreakEvenPageItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.InsertSectionBreakOddPageItem1)})
+        Me.InsertBreakItem1.Name = "InsertBreakItem1"
+        '
+        'InsertPageBreakItem1
+        '
+        Me.InsertPageBreakItem1.Id = 95
+        Me.InsertPageBreakItem1.Name = "InsertPageBreakItem1"
+        '
+        'InsertColumnBreakItem1
+        '
+        Me.InsertColumnBreakItem1.Id = 96
+        Me.InsertColumnBreakItem1.Name = "InsertColumnBreakItem1"
+        '
+        'InsertSectionBreakNextPageItem1
+        '
+        Me.InsertSectionBreakNextPageItem1.Id = 97
+        Me.InsertSectionBreakNextPageItem1.Name = "InsertSectionBreakNextPageItem1"
+        '
+        'InsertSectionBreakEvenPageItem1
+        '
+        Me.InsertSectionBreakEvenPageItem1.Id = 98
+        Me.InsertSectionBreakEvenPageItem1.Name = "InsertSectionBreakEvenPageItem1"
+        '
+        'InsertSectionBreakOddPageItem1
+        '
+        Me.InsertSectionBreakOddPageItem1.Id = 99
+        Me.InsertSectionBreakOddPageItem1.Name = "InsertSectionBreakOddPageItem1"
+        '
+        'ChangeSectionLineNumberingItem1
+        '
+        Me.ChangeSectionLineNumberingItem1.Id = 100
+        Me.ChangeSectionLineNumberingItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionLineNumberingNoneItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionLineNumberingContinuousItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionLineNumberingRestartNewPageItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SetSectionLineNumberingRestartNewSectionItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleParagraphSuppressLineNumbersItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ShowLineNumberingFormItem1, True)})
+        Me.ChangeSectionLineNumberingItem1.Name = "ChangeSectionLineNumberingItem1"
+        '
+        'SetSectionLineNumberingNoneItem1
+        '
+        Me.SetSectionLineNumberingNoneItem1.Id = 101
+        Me.SetSectionLineNumberingNoneItem1.Name = "SetSectionLineNumberingNoneItem1"
+        '
+        'SetSectionLineNumberingContinuousItem1
+        '
+        Me.SetSectionLineNumberingContinuousItem1.Id = 102
+        Me.SetSectionLineNumberingContinuousItem1.Name = "SetSectionLineNumberingContinuousItem1"
+        '
+        'SetSectionLineNumberingRestartNewPageItem1
+        '
+        Me.SetSectionLineNumberingRestartNewPageItem1.Id = 103
+        Me.SetSectionLineNumberingRestartNewPageItem1.Name = "SetSectionLineNumberingRestartNewPageItem1"
+        '
+        'SetSectionLineNumberingRestartNewSectionItem1
+        '
+        Me.SetSectionLineNumberingRestartNewSectionItem1.Id = 104
+        Me.SetSectionLineNumberingRestartNewSectionItem1.Name = "SetSectionLineNumberingRestartNewSectionItem1"
+        '
+        'ToggleParagraphSuppressLineNumbersItem1
+        '
+        Me.ToggleParagraphSuppressLineNumbersItem1.Id = 105
+        Me.ToggleParagraphSuppressLineNumbersItem1.Name = "ToggleParagraphSuppressLineNumbersItem1"
+        '
+        'ShowLineNumberingFormItem1
+        '
+        Me.ShowLineNumberingFormItem1.Id = 106
+        Me.ShowLineNumberingFormItem1.Name = "ShowLineNumberingFormItem1"
+        '
+        'ChangePageColorItem1
+        '
+        Me.ChangePageColorItem1.Id = 107
+        Me.ChangePageColorItem1.Name = "ChangePageColorItem1"
+        '
+        'InsertMergeFieldItem1
+        '
+        Me.InsertMergeFieldItem1.Id = 108
+        Me.InsertMergeFieldItem1.Name = "InsertMergeFieldItem1"
+        '
+        'ShowAllFieldCodesItem1
+        '
+        Me.ShowAllFieldCodesItem1.Id = 109
+        Me.ShowAllFieldCodesItem1.Name = "ShowAllFieldCodesItem1"
+        '
+        'ShowAllFieldResultsItem1
+        '
+        Me.ShowAllFieldResultsItem1.Id = 110
+        Me.ShowAllFieldResultsItem1.Name = "ShowAllFieldResultsItem1"
+        '
+        'ToggleViewMergedDataItem1
+        '
+        Me.ToggleViewMergedDataItem1.Id = 111
+        Me.ToggleViewMergedDataItem1.Name = "ToggleViewMergedDataItem1"
+        '
+        'SwitchToSimpleViewItem1
+        '
+        Me.SwitchToSimpleViewItem1.Id = 112
+        Me.SwitchToSimpleViewItem1.Name = "SwitchToSimpleViewItem1"
+        '
+        'SwitchToDraftViewItem1
+        '
+        Me.SwitchToDraftViewItem1.Id = 113
+        Me.SwitchToDraftViewItem1.Name = "SwitchToDraftViewItem1"
+        '
+        'SwitchToPrintLayoutViewItem1
+        '
+        Me.SwitchToPrintLayoutViewItem1.Id = 114
+        Me.SwitchToPrintLayoutViewItem1.Name = "SwitchToPrintLayoutViewItem1"
+        '
+        'ToggleShowHorizontalRulerItem1
+        '
+        Me.ToggleShowHorizontalRulerItem1.Id = 115
+        Me.ToggleShowHorizontalRulerItem1.Name = "ToggleShowHorizontalRulerItem1"
+        '
+        'ToggleShowVerticalRulerItem1
+        '
+        Me.ToggleShowVerticalRulerItem1.Id = 116
+        Me.ToggleShowVerticalRulerItem1.Name = "ToggleShowVerticalRulerItem1"
+        '
+        'ZoomOutItem1
+        '
+        Me.ZoomOutItem1.Id = 117
+        Me.ZoomOutItem1.Name = "ZoomOutItem1"
+        '
+        'ZoomInItem1
+        '
+        Me.ZoomInItem1.Id = 118
+        Me.ZoomInItem1.Name = "ZoomInItem1"
+        '
+        'GoToPageHeaderItem1
+        '
+        Me.GoToPageHeaderItem1.Id = 119
+        Me.GoToPageHeaderItem1.Name = "GoToPageHeaderItem1"
+        '
+        'GoToPageFooterItem1
+        '
+        Me.GoToPageFooterItem1.Id = 120
+        Me.GoToPageFooterItem1.Name = "GoToPageFooterItem1"
+        '
+        'GoToNextHeaderFooterItem1
+        '
+        Me.GoToNextHeaderFooterItem1.Id = 121
+        Me.GoToNextHeaderFooterItem1.Name = "GoToNextHeaderFooterItem1"
+        '
+        'GoToPreviousHeaderFooterItem1
+        '
+        Me.GoToPreviousHeaderFooterItem1.Id = 122
+        Me.GoToPreviousHeaderFooterItem1.Name = "GoToPreviousHeaderFooterItem1"
+        '
+        'ToggleLinkToPreviousItem1
+        '
+        Me.ToggleLinkToPreviousItem1.Id = 123
+        Me.ToggleLinkToPreviousItem1.Name = "ToggleLinkToPreviousItem1"
+        '
+        'ToggleDifferentFirstPageItem1
+        '
+        Me.ToggleDifferentFirstPageItem1.Id = 124
+        Me.ToggleDifferentFirstPageItem1.Name = "ToggleDifferentFirstPageItem1"
+        '
+        'ToggleDifferentOddAndEvenPagesItem1
+        '
+        Me.ToggleDifferentOddAndEvenPagesItem1.Id = 125
+        Me.ToggleDifferentOddAndEvenPagesItem1.Name = "ToggleDifferentOddAndEvenPagesItem1"
+        '
+        'ClosePageHeaderFooterItem1
+        '
+        Me.ClosePageHeaderFooterItem1.Id = 126
+        Me.ClosePageHeaderFooterItem1.Name = "ClosePageHeaderFooterItem1"
+        '
+        'ToggleFirstRowItem1
+        '
+        Me.ToggleFirstRowItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleFirstRowItem1.Id = 127
+        Me.ToggleFirstRowItem1.Name = "ToggleFirstRowItem1"
+        '
+        'ToggleLastRowItem1
+        '
+        Me.ToggleLastRowItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleLastRowItem1.Id = 128
+        Me.ToggleLastRowItem1.Name = "ToggleLastRowItem1"
+        '
+        'ToggleBandedRowsItem1
+        '
+        Me.ToggleBandedRowsItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleBandedRowsItem1.Id = 129
+        Me.ToggleBandedRowsItem1.Name = "ToggleBandedRowsItem1"
+        '
+        'ToggleFirstColumnItem1
+        '
+        Me.ToggleFirstColumnItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleFirstColumnItem1.Id = 130
+        Me.ToggleFirstColumnItem1.Name = "ToggleFirstColumnItem1"
+        '
+        'ToggleLastColumnItem1
+        '
+        Me.ToggleLastColumnItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleLastColumnItem1.Id = 131
+        Me.ToggleLastColumnItem1.Name = "ToggleLastColumnItem1"
+        '
+        'ToggleBandedColumnsItem1
+        '
+        Me.ToggleBandedColumnsItem1.CheckBoxVisibility = DevExpress.XtraBars.CheckBoxVisibility.BeforeText
+        Me.ToggleBandedColumnsItem1.Id = 132
+        Me.ToggleBandedColumnsItem1.Name = "ToggleBandedColumnsItem1"
+        '
+        'GalleryChangeTableStyleItem1
+        '
+        Me.GalleryChangeTableStyleItem1.CurrentItem = Nothing
+        Me.GalleryChangeTableStyleItem1.DeleteItemLink = Nothing
+        '
+        '
+        '
+        Me.GalleryChangeTableStyleItem1.Gallery.ColumnCount = 3
+        Me.GalleryChangeTableStyleItem1.Gallery.Groups.AddRange(New DevExpress.XtraBars.Ribbon.GalleryItemGroup() {Item1Group1})
+        Me.GalleryChangeTableStyleItem1.Gallery.ImageSize = New System.Drawing.Size(65, 46)
+        Me.GalleryChangeTableStyleItem1.Id = 133
+        Me.GalleryChangeTableStyleItem1.ModifyItemLink = Nothing
+        Me.GalleryChangeTableStyleItem1.Name = "GalleryChangeTableStyleItem1"
+        Me.GalleryChangeTableStyleItem1.NewItemLink = Nothing
+        Me.GalleryChangeTableStyleItem1.PopupGallery = Nothing
+        '
+        'ChangeTableBorderLineStyleItem1
+        '
+        Me.ChangeTableBorderLineStyleItem1.Edit = Me.RepositoryItemBorderLineStyle1
+        Me.ChangeTableBorderLineStyleItem1.EditWidth = 130
+        Me.ChangeTableBorderLineStyleItem1.Id = 134
+        Me.ChangeTableBorderLineStyleItem1.Name = "ChangeTableBorderLineStyleItem1"
+        '
+        'RepositoryItemBorderLineStyle1
+        '
+        Me.RepositoryItemBorderLineStyle1.AutoHeight = False
+        Me.RepositoryItemBorderLineStyle1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemBorderLineStyle1.Control = Me.recRich
+        Me.RepositoryItemBorderLineStyle1.Name = "RepositoryItemBorderLineStyle1"
+        '
+        'ChangeTableBorderLineWeightItem1
+        '
+        Me.ChangeTableBorderLineWeightItem1.Edit = Me.RepositoryItemBorderLineWeight1
+        Me.ChangeTableBorderLineWeightItem1.EditValue = 20
+        Me.ChangeTableBorderLineWeightItem1.EditWidth = 130
+        Me.ChangeTableBorderLineWeightItem1.Id = 135
+        Me.ChangeTableBorderLineWeightItem1.Name = "ChangeTableBorderLineWeightItem1"
+        '
+        'RepositoryItemBorderLineWeight1
+        '
+        Me.RepositoryItemBorderLineWeight1.AutoHeight = False
+        Me.RepositoryItemBorderLineWeight1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemBorderLineWeight1.Control = Me.recRich
+        Me.RepositoryItemBorderLineWeight1.Name = "RepositoryItemBorderLineWeight1"
+        '
+        'ChangeTableBorderColorItem1
+        '
+        Me.ChangeTableBorderColorItem1.Id = 136
+        Me.ChangeTableBorderColorItem1.Name = "ChangeTableBorderColorItem1"
+        '
+        'ChangeTableBordersItem1
+        '
+        Me.ChangeTableBordersItem1.Id = 137
+        Me.ChangeTableBordersItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsBottomBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsTopBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsLeftBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsRightBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ResetTableCellsAllBordersItem1, True), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsAllBordersItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsOutsideBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsInsideBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsInsideHorizontalBorderItem1, True), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableCellsInsideVerticalBorderItem1), New DevExpress.XtraBars.LinkPersistInfo(DevExpress.XtraBars.BarLinkUserDefines.KeyTip, Me.ToggleShowTableGridLinesItem1, "", True, True, True, 0, Nothing, DevExpress.XtraBars.BarItemPaintStyle.Standard, "TG", "")})
+        Me.ChangeTableBordersItem1.Name = "ChangeTableBordersItem1"
+        '
+        'ToggleTableCellsBottomBorderItem1
+        '
+        Me.ToggleTableCellsBottomBorderItem1.Id = 138
+        Me.ToggleTableCellsBottomBorderItem1.Name = "ToggleTableCellsBottomBorderItem1"
+        '
+        'ToggleTableCellsTopBorderItem1
+        '
+        Me.ToggleTableCellsTopBorderItem1.Id = 139
+        Me.ToggleTableCellsTopBorderItem1.Name = "ToggleTableCellsTopBorderItem1"
+        '
+        'ToggleTableCellsLeftBorderItem1
+        '
+        Me.ToggleTableCellsLeftBorderItem1.Id = 140
+        Me.ToggleTableCellsLeftBorderItem1.Name = "ToggleTableCellsLeftBorderItem1"
+        '
+        'ToggleTableCellsRightBorderItem1
+        '
+        Me.ToggleTableCellsRightBorderItem1.Id = 141
+        Me.ToggleTableCellsRightBorderItem1.Name = "ToggleTableCellsRightBorderItem1"
+        '
+        'ResetTableCellsAllBordersItem1
+        '
+        Me.ResetTableCellsAllBordersItem1.Id = 142
+        Me.ResetTableCellsAllBordersItem1.Name = "ResetTableCellsAllBordersItem1"
+        '
+        'ToggleTableCellsAllBordersItem1
+        '
+        Me.ToggleTableCellsAllBordersItem1.Id = 143
+        Me.ToggleTableCellsAllBordersItem1.Name = "ToggleTableCellsAllBordersItem1"
+        '
+        'ToggleTableCellsOutsideBorderItem1
+        '
+        Me.ToggleTableCellsOutsideBorderItem1.Id = 144
+        Me.ToggleTableCellsOutsideBorderItem1.Name = "ToggleTableCellsOutsideBorderItem1"
+        '
+        'ToggleTableCellsInsideBorderItem1
+        '
+        Me.ToggleTableCellsInsideBorderItem1.Id = 145
+        Me.ToggleTableCellsInsideBorderItem1.Name = "ToggleTableCellsInsideBorderItem1"
+        '
+        'ToggleTableCellsInsideHorizontalBorderItem1
+        '
+        Me.ToggleTableCellsInsideHorizontalBorderItem1.Id = 146
+        Me.ToggleTableCellsInsideHorizontalBorderItem1.Name = "ToggleTableCellsInsideHorizontalBorderItem1"
+        '
+        'ToggleTableCellsInsideVerticalBorderItem1
+        '
+        Me.ToggleTableCellsInsideVerticalBorderItem1.Id = 147
+        Me.ToggleTableCellsInsideVerticalBorderItem1.Name = "ToggleTableCellsInsideVerticalBorderItem1"
+        '
+        'ToggleShowTableGridLinesItem1
+        '
+        Me.ToggleShowTableGridLinesItem1.Id = 148
+        Me.ToggleShowTableGridLinesItem1.Name = "ToggleShowTableGridLinesItem1"
+        '
+        'ChangeTableCellsShadingItem1
+        '
+        Me.ChangeTableCellsShadingItem1.Id = 149
+        Me.ChangeTableCellsShadingItem1.Name = "ChangeTableCellsShadingItem1"
+        '
+        'SelectTableElementsItem1
+        '
+        Me.SelectTableElementsItem1.Id = 150
+        Me.SelectTableElementsItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SelectTableCellItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SelectTableColumnItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SelectTableRowItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.SelectTableItem1)})
+        Me.SelectTableElementsItem1.Name = "SelectTableElementsItem1"
+        '
+        'SelectTableCellItem1
+        '
+        Me.SelectTableCellItem1.Id = 151
+        Me.SelectTableCellItem1.Name = "SelectTableCellItem1"
+        '
+        'SelectTableColumnItem1
+        '
+        Me.SelectTableColumnItem1.Id = 152
+        Me.SelectTableColumnItem1.Name = "SelectTableColumnItem1"
+        '
+        'SelectTableRowItem1
+        '
+        Me.SelectTableRowItem1.Id = 153
+        Me.SelectTableRowItem1.Name = "SelectTableRowItem1"
+        '
+        'SelectTableItem1
+        '
+        Me.SelectTableItem1.Id = 154
+        Me.SelectTableItem1.Name = "SelectTableItem1"
+        '
+        'ShowTablePropertiesFormItem1
+        '
+        Me.ShowTablePropertiesFormItem1.Id = 155
+        Me.ShowTablePropertiesFormItem1.Name = "ShowTablePropertiesFormItem1"
+        '
+        'DeleteTableElementsItem1
+        '
+        Me.DeleteTableElementsItem1.Id = 156
+        Me.DeleteTableElementsItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.ShowDeleteTableCellsFormItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.DeleteTableColumnsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.DeleteTableRowsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.DeleteTableItem1)})
+        Me.DeleteTableElementsItem1.Name = "DeleteTableElementsItem1"
+        '
+        'ShowDeleteTableCellsFormItem1
+        '
+        Me.ShowDeleteTableCellsFormItem1.Id = 157
+        Me.ShowDeleteTableCellsFormItem1.Name = "ShowDeleteTableCellsFormItem1"
+        '
+        'DeleteTableColumnsItem1
+        '
+        Me.DeleteTableColumnsItem1.Id = 158
+        Me.DeleteTableColumnsItem1.Name = "DeleteTableColumnsItem1"
+        '
+        'DeleteTableRowsItem1
+        '
+        Me.DeleteTableRowsItem1.Id = 159
+        Me.DeleteTableRowsItem1.Name = "DeleteTableRowsItem1"
+        '
+        'DeleteTableItem1
+        '
+        Me.DeleteTableItem1.Id = 160
+        Me.DeleteTableItem1.Name = "DeleteTableItem1"
+        '
+        'InsertTableRowAboveItem1
+        '
+        Me.InsertTableRowAboveItem1.Id = 161
+        Me.InsertTableRowAboveItem1.Name = "InsertTableRowAboveItem1"
+        '
+        'InsertTableRowBelowItem1
+        '
+        Me.InsertTableRowBelowItem1.Id = 162
+        Me.InsertTableRowBelowItem1.Name = "InsertTableRowBelowItem1"
+        '
+        'InsertTableColumnToLeftItem1
+        '
+        Me.InsertTableColumnToLeftItem1.Id = 163
+        Me.InsertTableColumnToLeftItem1.Name = "InsertTableColumnToLeftItem1"
+        '
+        'InsertTableColumnToRightItem1
+        '
+        Me.InsertTableColumnToRightItem1.Id = 164
+        Me.InsertTableColumnToRightItem1.Name = "InsertTableColumnToRightItem1"
+        '
+        'MergeTableCellsItem1
+        '
+        Me.MergeTableCellsItem1.Id = 165
+        Me.MergeTableCellsItem1.Name = "MergeTableCellsItem1"
+        '
+        'sstcfVertragZusTextRTF
+        '
+        Me.sstcfVertragZusTextRTF.Id = 166
+        Me.sstcfVertragZusTextRTF.Name = "sstcfVertragZusTextRTF"
+        '
+        'SplitTableItem1
+        '
+        Me.SplitTableItem1.Id = 167
+        Me.SplitTableItem1.Name = "SplitTableItem1"
+        '
+        'ToggleTableAutoFitItem1
+        '
+        Me.ToggleTableAutoFitItem1.Id = 168
+        Me.ToggleTableAutoFitItem1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableAutoFitContentsItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableAutoFitWindowItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.ToggleTableFixedColumnWidthItem1)})
+        Me.ToggleTableAutoFitItem1.Name = "ToggleTableAutoFitItem1"
+        '
+        'ToggleTableAutoFitContentsItem1
+        '
+        Me.ToggleTableAutoFitContentsItem1.Id = 169
+        Me.ToggleTableAutoFitContentsItem1.Name = "ToggleTableAutoFitContentsItem1"
+        '
+        'ToggleTableAutoFitWindowItem1
+        '
+        Me.ToggleTableAutoFitWindowItem1.Id = 170
+        Me.ToggleTableAutoFitWindowItem1.Name = "ToggleTableAutoFitWindowItem1"
+        '
+        'ToggleTableFixedColumnWidthItem1
+        '
+        Me.ToggleTableFixedColumnWidthItem1.Id = 171
+        Me.ToggleTableFixedColumnWidthItem1.Name = "ToggleTableFixedColumnWidthItem1"
+        '
+        'ToggleTableCellsTopLeftAlignmentItem1
+        '
+        Me.ToggleTableCellsTopLeftAlignmentItem1.Id = 172
+        Me.ToggleTableCellsTopLeftAlignmentItem1.Name = "ToggleTableCellsTopLeftAlignmentItem1"
+        '
+        'ToggleTableCellsMiddleLeftAlignmentItem1
+        '
+        Me.ToggleTableCellsMiddleLeftAlignmentItem1.Id = 173
+        Me.ToggleTableCellsMiddleLeftAlignmentItem1.Name = "ToggleTableCellsMiddleLeftAlignmentItem1"
+        '
+        'ToggleTableCellsBottomLeftAlignmentItem1
+        '
+        Me.ToggleTableCellsBottomLeftAlignmentItem1.Id = 174
+        Me.ToggleTableCellsBottomLeftAlignmentItem1.Name = "ToggleTableCellsBottomLeftAlignmentItem1"
+        '
+        'ToggleTableCellsTopCenterAlignmentItem1
+        '
+        Me.ToggleTableCellsTopCenterAlignmentItem1.Id = 175
+        Me.ToggleTableCellsTopCenterAlignmentItem1.Name = "ToggleTableCellsTopCenterAlignmentItem1"
+        '
+        'ToggleTableCellsMiddleCenterAlignmentItem1
+        '
+        Me.ToggleTableCellsMiddleCenterAlignmentItem1.Id = 176
+        Me.ToggleTableCellsMiddleCenterAlignmentItem1.Name = "ToggleTableCellsMiddleCenterAlignmentItem1"
+        '
+        'ToggleTableCellsBottomCenterAlignmentItem1
+        '
+        Me.ToggleTableCellsBottomCenterAlignmentItem1.Id = 177
+        Me.ToggleTableCellsBottomCenterAlignmentItem1.Name = "ToggleTableCellsBottomCenterAlignmentItem1"
+        '
+        'ToggleTableCellsTopRightAlignmentItem1
+        '
+        Me.ToggleTableCellsTopRightAlignmentItem1.Id = 178
+        Me.ToggleTableCellsTopRightAlignmentItem1.Name = "ToggleTableCellsTopRightAlignmentItem1"
+        '
+        'ToggleTableCellsMiddleRightAlignmentItem1
+        '
+        Me.ToggleTableCellsMiddleRightAlignmentItem1.Id = 179
+        Me.ToggleTableCellsMiddleRightAlignmentItem1.Name = "ToggleTableCellsMiddleRightAlignmentItem1"
+        '
+        'ToggleTableCellsBottomRightAlignmentItem1
+        '
+        Me.ToggleTableCellsBottomRightAlignmentItem1.Id = 180
+        Me.ToggleTableCellsBottomRightAlignmentItem1.Name = "ToggleTableCellsBottomRightAlignmentItem1"
+        '
+        'ShowTableOptionsFormItem1
+        '
+        Me.ShowTableOptionsFormItem1.Id = 181
+        Me.ShowTableOptionsFormItem1.Name = "ShowTableOptionsFormItem1"
+        '
+        'CheckSpellingItem1
+        '
+        Me.CheckSpellingItem1.Id = 182
+        Me.CheckSpellingItem1.Name = "CheckSpellingItem1"
+        '
+        'ChangeLanguageItem1
+        '
+        Me.ChangeLanguageItem1.Id = 183
+        Me.ChangeLanguageItem1.Name = "ChangeLanguageItem1"
+        '
+        'ProtectDocumentItem1
+        '
+        Me.ProtectDocumentItem1.Id = 184
+        Me.ProtectDocumentItem1.Name = "ProtectDocumentItem1"
+        '
+        'ChangeRangeEditingPermissionsItem1
+        '
+        Me.ChangeRangeEditingPermissionsItem1.Id = 185
+        Me.ChangeRangeEditingPermissionsItem1.Name = "ChangeRangeEditingPermissionsItem1"
+        '
+        'UnprotectDocumentItem1
+        '
+        Me.UnprotectDocumentItem1.Id = 186
+        Me.UnprotectDocumentItem1.Name = "UnprotectDocumentItem1"
+        '
+        'ChangeCommentItem1
+        '
+        Me.ChangeCommentItem1.Id = 187
+        Me.ChangeCommentItem1.Name = "ChangeCommentItem1"
+        '
+        'ReviewersItem1
+        '
+        Me.ReviewersItem1.Id = 188
+        Me.ReviewersItem1.Name = "ReviewersItem1"
+        '
+        'ReviewingPaneItem1
+        '
+        Me.ReviewingPaneItem1.Id = 189
+        Me.ReviewingPaneItem1.Name = "ReviewingPaneItem1"
+        '
+        'bbiSchabloneSave
+        '
+        Me.bbiSchabloneSave.Caption = "Schablone einstellen$"
+        Me.bbiSchabloneSave.Id = 190
+        Me.bbiSchabloneSave.ImageOptions.ImageKey = "saveas"
+        Me.bbiSchabloneSave.ImageOptions.LargeImageKey = "saveas"
+        Me.bbiSchabloneSave.Name = "bbiSchabloneSave"
+        '
+        'bbiSchabloneAuswahl
+        '
+        Me.bbiSchabloneAuswahl.Caption = "Schablone Auswahl$"
+        Me.bbiSchabloneAuswahl.Id = 191
+        Me.bbiSchabloneAuswahl.ImageOptions.ImageKey = "multipledocuments"
+        Me.bbiSchabloneAuswahl.ImageOptions.LargeImageKey = "multipledocuments"
+        Me.bbiSchabloneAuswahl.Name = "bbiSchabloneAuswahl"
+        '
+        'HeaderFooterToolsRibbonPageCategory1
+        '
+        Me.HeaderFooterToolsRibbonPageCategory1.Appearance.BackColor = System.Drawing.Color.FromArgb(CType(CType(38, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(35, Byte), Integer))
+        Me.HeaderFooterToolsRibbonPageCategory1.Appearance.Options.UseBackColor = True
+        Me.HeaderFooterToolsRibbonPageCategory1.Control = Me.recRich
+        Me.HeaderFooterToolsRibbonPageCategory1.Name = "HeaderFooterToolsRibbonPageCategory1"
+        Me.HeaderFooterToolsRibbonPageCategory1.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.HeaderFooterToolsDesignRibbonPage1})
+        '
+        'HeaderFooterToolsDesignRibbonPage1
+        '
+        Me.HeaderFooterToolsDesignRibbonPage1.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1, Me.HeaderFooterToolsDesignOptionsRibbonPageGroup1, Me.HeaderFooterToolsDesignCloseRibbonPageGroup1})
+        Me.HeaderFooterToolsDesignRibbonPage1.Name = "HeaderFooterToolsDesignRibbonPage1"
+        '
+        'HeaderFooterToolsDesignNavigationRibbonPageGroup1
+        '
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.ItemLinks.Add(Me.GoToPageHeaderItem1, "E")
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.ItemLinks.Add(Me.GoToPageFooterItem1, "G")
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.ItemLinks.Add(Me.GoToNextHeaderFooterItem1, "X")
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.ItemLinks.Add(Me.GoToPreviousHeaderFooterItem1, "R")
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.ItemLinks.Add(Me.ToggleLinkToPreviousItem1, "K")
+        Me.HeaderFooterToolsDesignNavigationRibbonPageGroup1.Name = "HeaderFooterToolsDesignNavigationRibbonPageGroup1"
+        '
+        'HeaderFooterToolsDesignOptionsRibbonPageGroup1
+        '
+        Me.HeaderFooterToolsDesignOptionsRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.HeaderFooterToolsDesignOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleDifferentFirstPageItem1, "A")
+        Me.HeaderFooterToolsDesignOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleDifferentOddAndEvenPagesItem1, "V")
+        Me.HeaderFooterToolsDesignOptionsRibbonPageGroup1.Name = "HeaderFooterToolsDesignOptionsRibbonPageGroup1"
+        '
+        'HeaderFooterToolsDesignCloseRibbonPageGroup1
+        '
+        Me.HeaderFooterToolsDesignCloseRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.HeaderFooterToolsDesignCloseRibbonPageGroup1.ItemLinks.Add(Me.ClosePageHeaderFooterItem1, "C")
+        Me.HeaderFooterToolsDesignCloseRibbonPageGroup1.Name = "HeaderFooterToolsDesignCloseRibbonPageGroup1"
+        '
+        'TableToolsRibbonPageCategory1
+        '
+        Me.TableToolsRibbonPageCategory1.Appearance.BackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(233, Byte), Integer), CType(CType(20, Byte), Integer))
+        Me.TableToolsRibbonPageCategory1.Appearance.Options.UseBackColor = True
+        Me.TableToolsRibbonPageCategory1.Control = Me.recRich
+        Me.TableToolsRibbonPageCategory1.Name = "TableToolsRibbonPageCategory1"
+        Me.TableToolsRibbonPageCategory1.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.TableDesignRibbonPage1, Me.TableLayoutRibbonPage1})
+        '
+        'TableDesignRibbonPage1
+        '
+        Me.TableDesignRibbonPage1.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.TableStyleOptionsRibbonPageGroup1, Me.TableStylesRibbonPageGroup1, Me.TableDrawBordersRibbonPageGroup1})
+        Me.TableDesignRibbonPage1.Name = "TableDesignRibbonPage1"
+        '
+        'TableStyleOptionsRibbonPageGroup1
+        '
+        Me.TableStyleOptionsRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleFirstRowItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleLastRowItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleBandedRowsItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleFirstColumnItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleLastColumnItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.ItemLinks.Add(Me.ToggleBandedColumnsItem1)
+        Me.TableStyleOptionsRibbonPageGroup1.Name = "TableStyleOptionsRibbonPageGroup1"
+        '
+        'TableStylesRibbonPageGroup1
+        '
+        Me.TableStylesRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TableStylesRibbonPageGroup1.ItemLinks.Add(Me.GalleryChangeTableStyleItem1)
+        Me.TableStylesRibbonPageGroup1.Name = "TableStylesRibbonPageGroup1"
+        '
+        'TableDrawBordersRibbonPageGroup1
+        '
+        Me.TableDrawBordersRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[True]
+        Me.TableDrawBordersRibbonPageGroup1.ItemLinks.Add(Me.ChangeTableBorderLineStyleItem1)
+        Me.TableDrawBordersRibbonPageGroup1.ItemLinks.Add(Me.ChangeTableBorderLineWeightItem1)
+        Me.TableDrawBordersRibbonPageGroup1.ItemLinks.Add(Me.ChangeTableBorderColorItem1, "C")
+        Me.TableDrawBordersRibbonPageGroup1.ItemLinks.Add(Me.ChangeTableBordersItem1, "B")
+        Me.TableDrawBordersRibbonPageGroup1.ItemLinks.Add(Me.ChangeTableCellsShadingItem1, "H")
+        Me.TableDrawBordersRibbonPageGroup1.Name = "TableDrawBordersRibbonPageGroup1"
+        '
+        'TableLayoutRibbonPage1
+        '
+        Me.TableLayoutRibbonPage1.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.TableTableRibbonPageGroup1, Me.TableRowsAndColumnsRibbonPageGroup1, Me.TableMergeRibbonPageGroup1, Me.TableCellSizeRibbonPageGroup1, Me.TableAlignmentRibbonPageGroup1})
+        Me.TableLayoutRibbonPage1.Name = "TableLayoutRibbonPage1"
+        '
+        'TableTableRibbonPageGroup1
+        '
+        Me.TableTableRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TableTableRibbonPageGroup1.ItemLinks.Add(Me.SelectTableElementsItem1, "K")
+        Me.TableTableRibbonPageGroup1.ItemLinks.Add(Me.ToggleShowTableGridLinesItem1, "TG")
+        Me.TableTableRibbonPageGroup1.ItemLinks.Add(Me.ShowTablePropertiesFormItem1, "O")
+        Me.TableTableRibbonPageGroup1.Name = "TableTableRibbonPageGroup1"
+        '
+        'TableRowsAndColumnsRibbonPageGroup1
+        '
+        Me.TableRowsAndColumnsRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[True]
+        Me.TableRowsAndColumnsRibbonPageGroup1.ItemLinks.Add(Me.DeleteTableElementsItem1, "D")
+        Me.TableRowsAndColumnsRibbonPageGroup1.ItemLinks.Add(Me.InsertTableRowAboveItem1, "A")
+        Me.TableRowsAndColumnsRibbonPageGroup1.ItemLinks.Add(Me.InsertTableRowBelowItem1, "E")
+        Me.TableRowsAndColumnsRibbonPageGroup1.ItemLinks.Add(Me.InsertTableColumnToLeftItem1, "L")
+        Me.TableRowsAndColumnsRibbonPageGroup1.ItemLinks.Add(Me.InsertTableColumnToRightItem1, "R")
+        Me.TableRowsAndColumnsRibbonPageGroup1.Name = "TableRowsAndColumnsRibbonPageGroup1"
+        '
+        'TableMergeRibbonPageGroup1
+        '
+        Me.TableMergeRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TableMergeRibbonPageGroup1.ItemLinks.Add(Me.MergeTableCellsItem1, "M")
+        Me.TableMergeRibbonPageGroup1.ItemLinks.Add(Me.sstcfVertragZusTextRTF, "P")
+        Me.TableMergeRibbonPageGroup1.ItemLinks.Add(Me.SplitTableItem1, "Q")
+        Me.TableMergeRibbonPageGroup1.Name = "TableMergeRibbonPageGroup1"
+        '
+        'TableCellSizeRibbonPageGroup1
+        '
+        Me.TableCellSizeRibbonPageGroup1.AllowTextClipping = False
+        Me.TableCellSizeRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[True]
+        Me.TableCellSizeRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableAutoFitItem1, "F")
+        Me.TableCellSizeRibbonPageGroup1.Name = "TableCellSizeRibbonPageGroup1"
+        '
+        'TableAlignmentRibbonPageGroup1
+        '
+        Me.TableAlignmentRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsTopLeftAlignmentItem1, "TL")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsMiddleLeftAlignmentItem1, "CL")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsBottomLeftAlignmentItem1, "BL")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsTopCenterAlignmentItem1, "TC")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsMiddleCenterAlignmentItem1, "CC")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsBottomCenterAlignmentItem1, "BC")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsTopRightAlignmentItem1, "TR")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsMiddleRightAlignmentItem1, "CR")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ToggleTableCellsBottomRightAlignmentItem1, "BR")
+        Me.TableAlignmentRibbonPageGroup1.ItemLinks.Add(Me.ShowTableOptionsFormItem1, "N")
+        Me.TableAlignmentRibbonPageGroup1.Name = "TableAlignmentRibbonPageGroup1"
+        '
+        'rpMainMenu
+        '
+        Me.rpMainMenu.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.rpgAktionen, Me.rpgKonfiguration, Me.rpgClose})
+        Me.rpMainMenu.Name = "rpMainMenu"
+        Me.rpMainMenu.Text = "Hauptmenu$"
+        '
+        'rpgAktionen
+        '
+        Me.rpgAktionen.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiBearbeiten)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiSpeichern)
+        Me.rpgAktionen.ItemLinks.Add(Me.bbiAbbrechen)
+        Me.rpgAktionen.Name = "rpgAktionen"
+        Me.rpgAktionen.Text = "Aktionen$"
+        '
+        'rpgKonfiguration
+        '
+        Me.rpgKonfiguration.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgKonfiguration.ItemLinks.Add(Me.bbiSchabloneSave)
+        Me.rpgKonfiguration.ItemLinks.Add(Me.bsiModelle)
+        Me.rpgKonfiguration.ItemLinks.Add(Me.bbiSchabloneAuswahl)
+        Me.rpgKonfiguration.Name = "rpgKonfiguration"
+        Me.rpgKonfiguration.Text = "Konfiguration$"
+        '
+        'rpgClose
+        '
+        Me.rpgClose.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.rpgClose.ItemLinks.Add(Me.bbiClose)
+        Me.rpgClose.Name = "rpgClose"
+        Me.rpgClose.Text = "Beenden$"
+        '
+        'HomeRibbonPage1
+        '
+        Me.HomeRibbonPage1.Groups.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPageGroup() {Me.ClipboardRibbonPageGroup1, Me.FontRibbonPageGroup1, Me.ParagraphRibbonPageGroup1, Me.StylesRibbonPageGroup1, Me.EditingRibbonPageGroup1})
+        Me.HomeRibbonPage1.Name = "HomeRibbonPage1"
+        ReduceOperation1.Behavior = DevExpress.XtraBars.Ribbon.ReduceOperationBehavior.UntilAvailable
+        ReduceOperation1.GroupName = Nothing
+        ReduceOperation1.ItemLinkIndex = 0
+        ReduceOperation1.ItemLinksCount = 0
+        ReduceOperation1.Operation = DevExpress.XtraBars.Ribbon.ReduceOperationType.Gallery
+        Me.HomeRibbonPage1.ReduceOperations.Add(ReduceOperation1)
+        '
+        'ClipboardRibbonPageGroup1
+        '
+        Me.ClipboardRibbonPageGroup1.CaptionButtonVisible = DevExpress.Utils.DefaultBoolean.[False]
+        Me.ClipboardRibbonPageGroup1.ItemLinks.Add(Me.PasteItem1, "V")
+    End Sub
+End Class

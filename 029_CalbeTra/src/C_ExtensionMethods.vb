@@ -1,0 +1,3 @@
+Public Class C_ExtensionMethods
+
+End Class

@@ -1,0 +1,17 @@
+Public Class C_ValidError
+
+    Public Property Code As String
+    Public Property Message As String
+    Public Property Parameter As Object
+
+    Public Sub New(ByVal code As String, ByVal message As String)
+        Me.Code = code
+        Me.Message = message
+    End Sub
+    Public Sub New(ByVal code As String, ByVal message As String, ByVal parameter As Object)
+        Me.Code = code
+        Me.Message = message
+        Me.Parameter = parameter
+    End Sub
+
+End Class

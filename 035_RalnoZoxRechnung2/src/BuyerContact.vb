@@ -1,0 +1,13 @@
+Imports System.Xml.Serialization
+
+''' <summary>
+''' Adds no members. ContactType content is written under the BuyerContact root element.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("XmlSchemaClassGenerator", "2.1.1144.0"),
+ System.SerializableAttribute(),
+ System.Diagnostics.DebuggerStepThroughAttribute(),
+ System.ComponentModel.DesignerCategoryAttribute("code"),
+ System.Xml.Serialization.XmlRootAttribute("BuyerContact", [Namespace]:="urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")>
+Public Class BuyerContact
+    Inherits ContactType
+End Class

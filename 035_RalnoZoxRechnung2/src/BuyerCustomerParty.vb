@@ -1,0 +1,13 @@
+Imports System.Xml.Serialization
+
+''' <summary>
+''' Adds no members. CustomerPartyType content is written under the BuyerCustomerParty root element.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("XmlSchemaClassGenerator", "2.1.1144.0"),
+ System.SerializableAttribute(),
+ System.Diagnostics.DebuggerStepThroughAttribute(),
+ System.ComponentModel.DesignerCategoryAttribute("code"),
+ System.Xml.Serialization.XmlRootAttribute("BuyerCustomerParty", [Namespace]:="urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")>
+Public Class BuyerCustomerParty
+    Inherits CustomerPartyType
+End Class

@@ -1,0 +1,14 @@
+Imports System.Xml.Serialization
+
+''' <summary>
+''' Adds no members. ClassificationCategoryType content is written under the ClassificationCategory
+''' root element.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("XmlSchemaClassGenerator", "2.1.1144.0"),
+ System.SerializableAttribute(),
+ System.Diagnostics.DebuggerStepThroughAttribute(),
+ System.ComponentModel.DesignerCategoryAttribute("code"),
+ System.Xml.Serialization.XmlRootAttribute("ClassificationCategory", [Namespace]:="urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2")>
+Public Class ClassificationCategory
+    Inherits ClassificationCategoryType
+End Class
