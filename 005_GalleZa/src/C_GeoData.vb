@@ -277,6 +277,24 @@ Partial Public Class C_GeoData
         Return ConvertToStandardSrid(lGeoCoord, proj)
     End Function
 
+    ''' <summary>
+    ''' Moves the points from the given projection into Standard_EPSG; the WGS84 values of the points are kept.
+    ''' </summary>
+    Public Function ConvertToStandardSrid(lGeoCoord As List(Of GeoPoint), sourceProjection As ProjectionInfo) As List(Of GeoPoint)
+        Dim lResult As New List(Of GeoPoint)
+        Dim At(lGeoCoord.Count * 2 - 1) As Double
+        For i As Integer = 0 To lGeoCoord.Count - 1
+            At(i * 2) = lGeoCoord(i).Point_X
+            At(i * 2 + 1) = lGeoCoord(i).Point_Y
+        Next
+        Dim z(lGeoCoord.Count - 1) As Double
+        DotSpatial.Projections.Reproject.ReprojectPoints(At, z, sourceProjection, GetProjection(CStr(Standard_EPSG)), 0, lGeoCoord.Count)
+        For i As Integer = 0 To lGeoCoord.Count - 1
+            lResult.Add(New GeoPoint(At(i * 2 + 1), At(i * 2), lGeoCoord(i).Point_Z, Standard_EPSG) With {.Wgs84_Latit = lGeoCoord(i).Wgs84_Latit, .Wgs84_Longit = lGeoCoord(i).Wgs84_Longit})
+        Next
+        Return lResult
+    End Function
+
     Public Shared Function GetEPSGByName(strEpsgName As String) As Integer
         ' Input is lowercased, so matching ignores case. A Nothing name throws here. Unknown names
         ' return 0.
