@@ -32,7 +32,11 @@ namespace DotSpatial.Data
                         if (types[i] == null && values[i] != null) types[i] = values[i].GetType();
                     }
                     rows.Add(values);
-                    new Feature(f.Geometry, shp);
+                    // A polygon or line shape of one part is one Polygon or LineString, as in DotSpatial.
+                    var g = f.Geometry;
+                    if ((g is NetTopologySuite.Geometries.MultiPolygon || g is NetTopologySuite.Geometries.MultiLineString) && g.NumGeometries == 1)
+                        g = g.GetGeometryN(0);
+                    new Feature(g, shp);
                 }
                 for (int i = 0; i < names.Count; i++) shp.DataTable.Columns.Add(names[i], types[i] ?? typeof(string));
             }
