@@ -28,9 +28,10 @@ namespace DotSpatial.Projections
             { 28402, "+proj=tmerc +lat_0=0 +lon_0=9 +k=1 +x_0=2500000 +y_0=0 +ellps=krass +towgs84=23.92,-141.27,-80.9,0,0.35,0.82,-0.12 +units=m +no_defs" },
             { 28403, "+proj=tmerc +lat_0=0 +lon_0=15 +k=1 +x_0=3500000 +y_0=0 +ellps=krass +towgs84=23.92,-141.27,-80.9,0,0.35,0.82,-0.12 +units=m +no_defs" },
             { 31287, "+proj=lcc +lat_0=47.5 +lon_0=13.33333333333333 +lat_1=49 +lat_2=46 +x_0=400000 +y_0=400000 " + Mgi },
-            { 31251, "+proj=tmerc +lat_0=0 +lon_0=28 +k=1 +x_0=0 +y_0=-5000000 +pm=ferro " + Mgi },
-            { 31252, "+proj=tmerc +lat_0=0 +lon_0=31 +k=1 +x_0=0 +y_0=-5000000 +pm=ferro " + Mgi },
-            { 31253, "+proj=tmerc +lat_0=0 +lon_0=34 +k=1 +x_0=0 +y_0=-5000000 +pm=ferro " + Mgi },
+            // The Ferro zones (Ferro 28°, 31°, 34°) are given by their Greenwich meridians.
+            { 31251, "+proj=tmerc +lat_0=0 +lon_0=10.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
+            { 31252, "+proj=tmerc +lat_0=0 +lon_0=13.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
+            { 31253, "+proj=tmerc +lat_0=0 +lon_0=16.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
             { 31254, "+proj=tmerc +lat_0=0 +lon_0=10.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
             { 31255, "+proj=tmerc +lat_0=0 +lon_0=13.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
             { 31256, "+proj=tmerc +lat_0=0 +lon_0=16.33333333333333 +k=1 +x_0=0 +y_0=-5000000 " + Mgi },
@@ -77,7 +78,7 @@ namespace DotSpatial.Projections
                 rf = double.IsNaN(b) || b == a ? 0 : a / (a - b);
             }
             string towgs = p.TryGetValue("towgs84", out var tw) ? tw : (ellps == "WGS84" ? "0,0,0,0,0,0,0" : null);
-            string pm = p.TryGetValue("pm", out var pmName) && pmName == "ferro" ? "PRIMEM[\"Ferro\",-17.66666666666667]" : "PRIMEM[\"Greenwich\",0]";
+            string pm = "PRIMEM[\"Greenwich\",0]";
             string datum = "DATUM[\"D_" + (ellps ?? "sphere") + "\",SPHEROID[\"" + (ellps ?? "sphere") + "\"," + F(a) + "," + F(rf) + "]"
                 + (towgs != null ? ",TOWGS84[" + towgs + "]" : "") + "]";
             string geogcs = "GEOGCS[\"GCS_" + (ellps ?? "sphere") + "\"," + datum + "," + pm + ",UNIT[\"degree\",0.0174532925199433]]";
@@ -113,7 +114,7 @@ namespace DotSpatial.Projections
                     break;
                 case "laea":
                     projection = "lambert_azimuthal_equal_area";
-                    Add("latitude_of_center", D("lat_0", 0)); Add("longitude_of_center", D("lon_0", 0));
+                    Add("latitude_of_origin", D("lat_0", 0)); Add("central_meridian", D("lon_0", 0));
                     Add("false_easting", D("x_0", 0)); Add("false_northing", D("y_0", 0));
                     break;
                 case "somerc":
