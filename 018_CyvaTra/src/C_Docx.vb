@@ -883,6 +883,17 @@ Public Class C_Docx
 
     End Sub
 
+    Sub StyleSpacingBetweenLines(pPoint As Integer)
+        If document.MainDocumentPart.StyleDefinitionsPart.Styles.Count > 0 Then
+            Dim tStyle As Style = document.MainDocumentPart.StyleDefinitionsPart.Styles.ElementAtOrDefault(0)
+            If tStyle.StyleId = "DefaultStyle" Then
+                ' The line height is in twips and exact: 12 pt gives 240.
+                tStyle.StyleParagraphProperties.SpacingBetweenLines.Line.Value = 20 * pPoint
+                tStyle.StyleParagraphProperties.SpacingBetweenLines.LineRule = LineSpacingRuleValues.Exact
+            End If
+        End If
+    End Sub
+
     ''' <summary>
     ''' Tabelle erstellen
     ''' </summary>
@@ -1971,7 +1982,7 @@ Public Class C_Docx
                         Case "PageSize"
                             PageWidth = CType(sectionProps.ChildElements(ps), PageSize).Width
                         Case "PageMargin"
-                            PageMargin = CType(sectionProps.ChildElements(ps), PageMargin).Left + CType(sectionProps.ChildElements(ps), PageMargin).Right
+                            PageMargin = CDbl(CType(sectionProps.ChildElements(ps), PageMargin).Left.Value) + CDbl(CType(sectionProps.ChildElements(ps), PageMargin).Right.Value)
                     End Select
                 Next
                 sectionProps = Nothing
@@ -2074,7 +2085,7 @@ Public Class C_Docx
                         New DW.Inline(
                             New DW.Extent() With {.Cx = width, .Cy = height},
                             New DW.EffectExtent() With {.LeftEdge = 0L, .TopEdge = 0L, .RightEdge = 0L, .BottomEdge = 0L},
-                            New DW.DocProperties() With {.Id = CType(1UI, System.UInt32Value), .Name = "Picture1"},
+                            New DW.DocProperties() With {.Id = CType(1UI, UInt32Value), .Name = "Picture1"},
                             New DW.NonVisualGraphicFrameDrawingProperties(
                               New A.GraphicFrameLocks() With {.NoChangeAspect = True}),
                             New A.Graphic(
@@ -2082,7 +2093,7 @@ Public Class C_Docx
                                 New PIC.Picture(
                                   New PIC.NonVisualPictureProperties(
                                     New PIC.NonVisualDrawingProperties() With {
-                                      .Id = CType(0UI, System.UInt32Value),
+                                      .Id = CType(0UI, UInt32Value),
                                       .Name = "Koala.jpg"
                                     },
                                     New PIC.NonVisualPictureDrawingProperties()),

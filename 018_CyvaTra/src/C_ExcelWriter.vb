@@ -36,6 +36,13 @@ Partial Public Class C_ExcelWriter
         _filename = filename
         _ExistsFirstSheet = False
     End Sub
+    Public Sub SetSheet()
+
+        For i = 0 To spreadSheet.WorkbookPart.WorksheetParts.Count - 1
+
+        Next
+
+    End Sub
     Public Sub AddSheet(SheetName As String)
 
         ' Rows queued but not yet written by SaveSheet are dropped here.
@@ -280,6 +287,188 @@ Partial Public Class C_ExcelWriter
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Each item of pArrListByRef must be indexable with at least three entries. All three columns
+    ''' are strings, so they are exported as text under their column names. Duplicate column names
+    ''' make DataTable.Columns.Add throw.
+    ''' </summary>
+    Public Function RunExport(ByRef pMssgByRef As String, ByVal pSheetName As String, pCol1 As String, pCol2 As String, pCol3 As String, ByRef pArrListByRef As ArrayList) As Boolean
+
+        Dim LlstHeader As New ArrayList
+        Dim LlstFormat As New ArrayList
+
+        Using LDataTable As New DataTable
+
+            'compongo pDataTableByRef
+            LDataTable.Columns.Add(pCol1, Type.GetType("System.String"))
+            LDataTable.Columns.Add(pCol2, Type.GetType("System.String"))
+            LDataTable.Columns.Add(pCol3, Type.GetType("System.String"))
+
+            For LrowCurr = 0 To pArrListByRef.Count - 1
+                Dim LDataRow As DataRow
+                LDataRow = LDataTable.NewRow
+
+                LDataRow(0) = pArrListByRef(LrowCurr)(0)
+                LDataRow(1) = pArrListByRef(LrowCurr)(1)
+                LDataRow(2) = pArrListByRef(LrowCurr)(2)
+
+                LDataTable.Rows.Add(LDataRow)
+            Next
+
+            ' Returning inside Using is fine here, because ExportDataTable has already copied
+            ' every value into Row objects before the table is disposed.
+            Return RunExport(pMssgByRef, pSheetName, LDataTable, LlstHeader, LlstFormat)
+
+        End Using
+
+    End Function
+    ''' <summary>
+    ''' The grid's DataSource must be a BindingSource whose DataSource is a DataTable, and each row
+    ''' must be bound to a DataRowView. Otherwise the CType calls throw.
+    ''' </summary>
+    Public Function RunExport(ByRef pMssgByRef As String, ByVal pSheetName As String, ByRef pDGV As Windows.Forms.DataGridView) As Boolean
+
+        Dim LlstHeader As New ArrayList
+        Dim LlstFormat As New ArrayList
+        Dim LDataTable As New DataTable
+
+        With pDGV
+            'crea il datatable vuto in base alle colonne visibili
+            Dim icol As Integer
+            Dim LTableView As DataTable
+            Dim ColHead As DataColumn
+            ' Columns are taken in grid index order, not display order, and there is no Visible
+            ' check. Only grid columns whose DataPropertyName exists in the table are exported.
+            For icol = 0 To .Columns.Count - 1
+                LTableView = CType(.DataSource, BindingSource).DataSource
+                If LTableView.Columns.Contains(.Columns(icol).DataPropertyName) Then
+                    ColHead = LTableView.Columns(.Columns(icol).DataPropertyName)
+                    LDataTable.Columns.Add(ColHead.ColumnName, ColHead.DataType)
+                    LlstHeader.Add(.Columns(icol).HeaderText)
+                    LlstFormat.Add(.Columns(icol).DefaultCellStyle.Format)
+                End If
+                LTableView = Nothing
+
+            Next
+
+            'popola le righe
+            For LrowCurr = 0 To .Rows.Count - 1
+                Dim LDataRow As DataRow
+                LDataRow = LDataTable.NewRow
+                For LCurCol = 0 To LDataTable.Columns.Count - 1
+                    ' Rows follow the grid's Rows collection, so the sort and filter shown in the
+                    ' grid decide the order and content of the export.
+                    LDataRow(LDataTable.Columns(LCurCol).ColumnName) = CType(.Rows(LrowCurr).DataBoundItem, DataRowView).Item(LDataTable.Columns(LCurCol).ColumnName)
+                Next
+                LDataTable.Rows.Add(LDataRow)
+            Next
+        End With
+
+        Return RunExport(pMssgByRef, pSheetName, LDataTable, LlstHeader, LlstFormat)
+
+    End Function
+    ''' <summary>
+    ''' pFormat and pColHeader are filled or rewritten in place, so the caller's lists change. When
+    ''' this returns, both hold at least one entry per column.
+    ''' </summary>
+    Public Function RunExport(ByRef pMssgByRef As String, ByVal pSheetName As String, ByVal pDataTable As DataTable, pColHeader As ArrayList, pFormat As ArrayList) As Boolean
+
+        Dim lRet As Boolean = True
+
+        Dim Ltable As DataTable
+        Ltable = pDataTable
+
+        If pFormat.Count = 0 Then
+            For iCol = 0 To Ltable.Columns.Count - 1
+                Dim systemType As String
+                systemType = Ltable.Columns(iCol).DataType.Name
+                Select Case systemType
+                    Case "Decimal"
+                        Dim LcolIndex As Integer = iCol
+                        ' A Decimal column gets "0.00" only if its name does not begin with "ID"
+                        ' (case-sensitive under the default binary compare) and at least one
+                        ' non-null value has a fraction. For example, 3.5 gives "0.00", while 12
+                        ' and 40 give "0".
+                        If Not (Mid(Ltable.Columns(iCol).ColumnName, 1, 2) = "ID") AndAlso
+                        pDataTable.Rows.Cast(Of DataRow).Where(Function(row) Not IsDBNull(row(LcolIndex)) AndAlso System.Math.Truncate(row(LcolIndex)) <> row(LcolIndex)).Take(1).Count <> 0 Then
+                            pFormat.Add("0.00")
+                        Else
+                            pFormat.Add("0")
+                        End If
+                    Case "Int64", "Int32", "Int16"
+                        pFormat.Add("0")
+                    ' Double columns always get two decimals, whatever their values are.
+                    Case "Double"
+                        pFormat.Add("0.00")
+                    Case "DateTime"
+                        pFormat.Add("dd.mm.yyyy")
+                    Case Else
+                        pFormat.Add("")
+                End Select
+            Next
+        Else
+            For iCol = 0 To Ltable.Columns.Count - 1
+                If iCol <= pFormat.Count - 1 Then
+                    'definizione dei formati x Excell
+                    Select Case UCase(pFormat(iCol))
+                        Case "", "0", "0.0", "0.00", "0.000"
+                            'nop
+                        Case "0.0000"
+                        Case UCase("dd.mm.yyyy")
+                            pFormat(iCol) = "dd.mm.yyyy"
+                        Case "N0"
+                            pFormat(iCol) = "0"
+                        Case "N1"
+                            pFormat(iCol) = "0.0"
+                        Case "N2"
+                            pFormat(iCol) = "0.00"
+                        Case "N3"
+                            pFormat(iCol) = "0.000"
+                        Case "D"
+                            pFormat(iCol) = "dd.mm.yyyy"
+                        Case Else
+                            pFormat(iCol) = ""
+                    End Select
+                Else
+                    ' Missing entries are padded with "" because ExportDataTable reads
+                    ' pFormat(LCurCol) for every column. Extra entries are ignored.
+                    pFormat.Add("")
+                End If
+            Next
+        End If
+        'COMPLETA LA DESCRIZIONE DEI CAMPI
+        If pColHeader.Count = 0 Then
+            For iCol = 0 To Ltable.Columns.Count - 1
+                pColHeader.Add(Ltable.Columns(iCol).ColumnName)
+            Next
+        Else
+            For iCol = 0 To Ltable.Columns.Count - 1
+                If iCol <= pColHeader.Count - 1 Then
+                    'nop
+                Else
+                    ' Missing headers are padded with "" so the header row has one cell for each
+                    ' column.
+                    pColHeader.Add("")
+                End If
+            Next
+        End If
+
+        Ltable = Nothing
+        'prosegue
+        Try
+            ' RunExport only buffers the rows. The caller must call SaveSheet before the next
+            ' AddSheet, because AddSheet empties ArrRow.
+            AddSheet(pSheetName)
+            ExportDataTable(pDataTable, pColHeader, pFormat)
+
+        Catch ex As Exception
+            pMssgByRef = ex.Message
+            lRet = False
+        End Try
+
+        Return lRet
+
+    End Function
     ''' <summary>
     ''' colHeader and format need at least one entry per table column. format(i) picks the ExcelCell
     ''' conversion for column i.

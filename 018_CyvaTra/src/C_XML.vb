@@ -55,7 +55,7 @@ Public Class C_XML
 	''' <param name="elData">the xelement name</param>
 	''' <param name="elName">the subxelement name</param>
 	''' <returns>string</returns>
-	Private Shared Function GetChildElementValue(elData As XElement, elName As String) As String
+	Public Shared Function GetChildElementValue(elData As XElement, elName As String) As String
 
 		' A missing parent or child element gives an empty string.
 		GetChildElementValue = ""
@@ -332,7 +332,7 @@ Public Class C_XML
 			If Not appList.Any Then    'Element created if not existing
 				Dim node As XElement = query(0)
 				Dim nodeChild As New XElement("RibbonForms")
-				nodeChild.Add(New XAttribute("RibbonStyleValue", "Default/Office2007/Office2010/Office2013/MacOffice/TabletOffice/OfficeUniversal/Office2019"))
+				nodeChild.Add(New XAttribute("RibbonStyleValue", "Default/Office2007/Office2010/Office2013/MacOffice/TabletOffice/OfficeUniversal/Office2019/Office365"))
 				nodeChild.Add("")
 				node.Add(nodeChild)
 			End If
