@@ -1,7 +1,5 @@
 namespace BraleRel {
     [System.ServiceModel.MessageContractAttribute(WrapperName = "getLieferscheinPictureResponse", WrapperNamespace = "http://tempuri.org/", IsWrapped = true)]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     public partial class getLieferscheinPictureResponse {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://tempuri.org/", Order=0)]
         public string getLieferscheinPictureResult;
@@ -150,8 +148,6 @@ namespace BraleRel {
     }
 
     [System.ServiceModel.MessageContractAttribute(WrapperName = "postOBRINOResponse", WrapperNamespace = "http://tempuri.org/", IsWrapped = true)]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     public partial class postOBRINOResponse {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://tempuri.org/", Order=0)]
         public string postOBRINOResult;
@@ -210,8 +206,6 @@ namespace BraleRel {
     }
 
     [System.ServiceModel.MessageContractAttribute(WrapperName = "getOBRINOConfigGeoObjectResponse", WrapperNamespace = "http://tempuri.org/", IsWrapped = true)]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     public partial class getOBRINOConfigGeoObjectResponse {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://tempuri.org/", Order=0)]
         public string getOBRINOConfigGeoObjectResult;
