@@ -1,6 +1,6 @@
 ' Written for the build: the piece of C_ExcelWriter holding CreateStylesheet is not in the repo.
 ' Cell formats in the order ExcelCell's StyleIndex values expect:
-' 0 default, 1 dd.mm.yyyy, 2 "0", 3 "0.0", 4 "0.00", 5 "0.000", 6 "0.0000".
+' 0 default (no number format, so FileCell writes text as a shared string), 1 dd.mm.yyyy, 2 "0", 3 "0.0", 4 "0.00", 5 "0.000", 6 "0.0000".
 Imports DocumentFormat.OpenXml
 Imports DocumentFormat.OpenXml.Spreadsheet
 
@@ -14,7 +14,7 @@ Partial Public Class C_ExcelWriter
             New NumberingFormat() With {.NumberFormatId = 167UI, .FormatCode = "0.0000"})
         numFmts.Count = 4UI
 
-        Dim cellFormats As New CellFormats(New CellFormat() With {.NumberFormatId = 0UI, .FontId = 0UI, .FillId = 0UI, .BorderId = 0UI, .FormatId = 0UI})
+        Dim cellFormats As New CellFormats(New CellFormat() With {.FontId = 0UI, .FillId = 0UI, .BorderId = 0UI, .FormatId = 0UI})
         For Each id As UInteger In New UInteger() {164UI, 1UI, 165UI, 2UI, 166UI, 167UI}
             cellFormats.Append(New CellFormat() With {.NumberFormatId = id, .FontId = 0UI, .FillId = 0UI, .BorderId = 0UI, .FormatId = 0UI, .ApplyNumberFormat = True})
         Next

@@ -1,0 +1,68 @@
+Imports System.IO
+Imports Xunit
+
+Public Class CyvaTraTests
+
+    Private Shared Function TempFile(ext As String) As String
+        Return Path.Combine(Path.GetTempPath(), "cyvatra_" & Guid.NewGuid.ToString("N") & ext)
+    End Function
+
+    <Fact>
+    Public Sub IniValueIsWrittenAndReadBack_DefaultNeverOverwrites()
+        Dim ini = TempFile(".config")
+        Try
+            CyvaTra.C_XML.IniXmlConfigOpen(ini)
+            ' A new key takes the default; a later default leaves the stored value alone.
+            Assert.Equal("10", CyvaTra.C_XML.IniXmlConfigKey("Zoom", "10", ini))
+            CyvaTra.C_XML.SaveXmlConfigKey("Zoom", "25", ini)
+            Assert.Equal("25", CyvaTra.C_XML.IniXmlConfigKey("Zoom", "10", ini))
+            Assert.Equal("25", CyvaTra.C_XML.IniXmlConfigKey("Zoom", ini))
+            Assert.Equal("", CyvaTra.C_XML.IniXmlConfigKey("Fehlt", ini))
+        Finally
+            File.Delete(ini)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub XlsxCellIsWrittenAndReadBack()
+        Dim xlsx = TempFile(".xlsx")
+        Try
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("Polter/Liste")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("B2", 0UI, "Fichte")
+            writer.FileClose()
+
+            ' AddSheet turns "/" into "_" in the sheet name.
+            Assert.Equal("Fichte", CyvaTra.C_ExcelReader.GetCellValue(xlsx, "Polter_Liste", "B2"))
+            Assert.Equal("", CyvaTra.C_ExcelReader.GetCellValue(xlsx, "Polter_Liste", "C9"))
+            Assert.Null(CyvaTra.C_ExcelReader.GetCellValue(xlsx, "Fehlt", "B2"))
+        Finally
+            File.Delete(xlsx)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DocxVariableParagraphIsReplaced()
+        Dim docx = TempFile(".docx")
+        Dim msg As String = ""
+        Try
+            Dim doc As New CyvaTra.C_Docx
+            Assert.True(doc.DocumentNew("", docx, msg), msg)
+            doc.LineLeft(10, "HOLZART")
+            doc.LineLeft(10, "Menge: 12 fm")
+            Assert.True(doc.DocumentSave(msg), msg)
+
+            Dim doc2 As New CyvaTra.C_Docx
+            Assert.True(doc2.DocumentOpen(docx, msg), msg)
+            doc2.VariableUpdate("holzart", "Fichte")
+            Dim text = doc2.ObjDocument.MainDocumentPart.Document.Body.InnerText
+            Assert.True(doc2.DocumentSave(msg), msg)
+
+            Assert.Equal("FichteMenge: 12 fm", text)
+        Finally
+            File.Delete(docx)
+        End Try
+    End Sub
+
+End Class
