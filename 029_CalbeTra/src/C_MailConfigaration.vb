@@ -384,6 +384,7 @@ Public Class C_MailConfigaration
         SMTP_NET = -1
         SMTP = 0
         GraphAPI = 1
+        EWS = 2
     End Enum
     ''' <summary>
     ''' This is False for SMTP_NET.
@@ -398,6 +399,15 @@ Public Class C_MailConfigaration
             Return _sendProtocol = SendProtocol.GraphAPI
         End Get
     End Property
+    Public ReadOnly Property UseSendClientEWS As Boolean
+        Get
+            Return _sendProtocol = SendProtocol.EWS
+        End Get
+    End Property
+    ''' <summary>
+    ''' Name of the Exchange version for EWS (e.g. Exchange2016); empty for the default.
+    ''' </summary>
+    Public Property MailServerVersion As String = ""
     <Obsolete("Use UseSendClientSMTP instead")>
     Public ReadOnly Property UseSendClientSMTP_Net As Boolean
         Get

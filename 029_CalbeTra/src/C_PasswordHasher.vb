@@ -78,7 +78,7 @@ Public Class C_PasswordHasher
     Public Shared Function HashPasswordArgon2(ByVal plainPassword As String) As String
 
         ' 1. Salt generieren (16 Bytes)
-        Dim saltBytes As Byte() = RandomNumberGenerator.GetBytes(16)
+        Dim saltBytes As Byte() = New Byte(15) {} : RandomNumberGenerator.Create().GetBytes(saltBytes)
 
         ' 2. Hashen mit Argon2id
         Using hasher As New Argon2id(Encoding.UTF8.GetBytes(plainPassword))

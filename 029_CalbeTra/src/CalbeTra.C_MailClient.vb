@@ -43,8 +43,8 @@ Partial Public Class C_MailClient
     Private Shared Function CreateFailCacheKey(_mailSettings As C_MailConfigaration) As String
       ' Use hash of password to avoid caching password in plain text as key
       ' Create a fingerprint of the current config to detect config changes
-      Dim _passwordHash = Convert.ToHexString(System.Security.Cryptography.SHA256.HashData(
-      System.Text.Encoding.UTF8.GetBytes(If(_mailSettings.SmtpPassword, ""))))
+      Dim _passwordHash = BitConverter.ToString(System.Security.Cryptography.SHA256.Create().ComputeHash(
+      System.Text.Encoding.UTF8.GetBytes(If(_mailSettings.SmtpPassword, "")))).Replace("-", "")
       Return $"{CreateCacheKey(_mailSettings)}|{_passwordHash}"
     End Function
 
@@ -588,7 +588,7 @@ Partial Public Class C_MailClient
     For _a = 0 To _mailData.MailAttachment.Count - 1
       If File.Exists(_mailData.MailAttachment(_a)) Then
         Using _FileStream As New System.IO.FileStream(_mailData.MailAttachment(_a), System.IO.FileMode.Open, System.IO.FileAccess.Read)
-          Dim _ms As New IO.MemoryStream
+          Dim _ms As New System.IO.MemoryStream
           _FileStream.CopyTo(_ms)
           _ms.Position = 0
           Dim _attachment As New System.Net.Mail.Attachment(_ms, System.IO.Path.GetFileName(_mailData.MailAttachment(_a)))
@@ -760,7 +760,7 @@ Partial Public Class C_MailClient
       For Each _file In _mailData.MailAttachment
         If System.IO.File.Exists(_file) Then
           Using _fileStream As New System.IO.FileStream(_file, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim _ms As New IO.MemoryStream()
+            Dim _ms As New System.IO.MemoryStream()
             _fileStream.CopyTo(_ms)
             _ms.Position = 0
             _msg.Attachments.AddFileAttachment(Path.GetFileName(_file), _ms.ToArray())
@@ -830,8 +830,8 @@ Partial Public Class C_MailClient
 
     Try
 
-      _tempDir = IO.Path.Combine(IO.Path.GetDirectoryName(pFilename), "WfpEMLTemp", Guid.NewGuid.ToString("N"))
-      IO.Directory.CreateDirectory(_tempDir)
+      _tempDir = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(pFilename), "WfpEMLTemp", Guid.NewGuid.ToString("N"))
+      System.IO.Directory.CreateDirectory(_tempDir)
 
       Using _client As New System.Net.Mail.SmtpClient
         _client.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
@@ -1036,7 +1036,7 @@ Partial Public Class C_MailClient
 
       Try
         Dim _ssLOptions = MailKit.Security.SecureSocketOptions.Auto
-        _client.Connect(_mailSettings.SmtpHost, _mailSettings.SmtpPort, _ssLOptions)
+        _client.Connect(_mailSettings.SmtpHost, CInt(_mailSettings.SmtpPort), _ssLOptions)
         If Not _client.IsConnected Then
           AddErrorMsg("Connection-Fehler: " & "The connection to the server is not established")
           RaiseEvent OnEmailSended(_mailData, False, "The connection to the server is not established")

@@ -16,7 +16,7 @@ Public NotInheritable Class c_cryption3Des
 
         ' Hash the key.
         Dim keyBytes() As Byte =
-            SHA1.HashData(Encoding.Unicode.GetBytes(key))
+            SHA1.Create().ComputeHash(Encoding.Unicode.GetBytes(key))
 
         ' Truncate or pad the hash.
         ReDim Preserve keyBytes(length - 1)

@@ -743,4 +743,59 @@ Public Class c_format
         Return strSB.ToString()
     End Function
 
+    Public Shared Function ValidateEmails(ByVal pEmail As String) As String
+        Dim rEmails As String = ""
+        Dim lListString As New List(Of String)
+        Dim lErrText As String = ""
+
+        ' Invalid addresses are left out here. Their text in lErrText is not returned.
+        Dim lCheckEmail As String = CheckEmail(pEmail, lErrText)
+        If lCheckEmail <> "" Then
+            Dim lListUnique() As String = Split(lCheckEmail, ";")
+            For liCnt As Integer = 0 To lListUnique.Count - 1
+                If Not lListString.Contains(lListUnique(liCnt)) Then
+                    lListString.Add(lListUnique(liCnt))
+                End If
+            Next
+        End If
+
+        For liCnt As Integer = 0 To lListString.Count - 1
+            rEmails &= IIf(rEmails = "", "", ";") & lListString(liCnt)
+        Next
+
+        Return rEmails
+    End Function
+    Public Shared Function CheckEmail(ByVal pEmail As String,
+                                      Optional ByRef pErrorByRef As String = "") As String
+        Dim rEmails As String = ""
+        Dim lListString As New List(Of String)
+        ' Only ";" separates addresses. Each one is trimmed, and empty entries are skipped.
+        Dim lFields() As String = Split(pEmail, ";")
+        For liCnt As Integer = 0 To lFields.Count - 1
+            Dim lEmailItem As String = Trim(lFields(liCnt))
+            If lEmailItem <> "" Then
+                Try
+                    ' The MailAddress constructor throws on a malformed address. Such entries go
+                    ' to pErrorByRef, joined by ",", and are added to any text the caller passed
+                    ' in.
+                    Dim lADR As New Net.Mail.MailAddress(lEmailItem)
+                    lListString.Add(lEmailItem)
+                    rEmails &= IIf(rEmails = "", "", ";") & lEmailItem
+                Catch ex As Exception
+                    'write in pErrorByRef
+                    pErrorByRef &= If(pErrorByRef = "", "", ",") & lEmailItem
+                End Try
+            End If
+        Next
+
+        'schauen, ob targetEmail eindeutig ist; wenn netwendig in rEmails kopieren
+        lListString = lListString.Distinct.ToList
+        rEmails = ""
+        For liCnt As Integer = 0 To lListString.Count - 1
+            rEmails &= IIf(rEmails = "", "", ";") & lListString(liCnt)
+        Next
+
+        Return rEmails
+    End Function
+
 End Class

@@ -38,7 +38,7 @@ Public Module ExtensionsDataRow
             Try
                 If targetType Is GetType(Decimal) OrElse targetType Is GetType(Decimal?) Then
 
-                    Return DirectCast(Convert.ToDecimal(value), T)
+                    Return DirectCast(CObj(Convert.ToDecimal(value)), T)
 
                 End If
 
@@ -156,7 +156,7 @@ Public Module ExtensionsDataRow
                                       Optional writeIndented As Boolean = False) As Task
 
         If dataTable Is Nothing OrElse dataTable.Rows.Count = 0 Then
-            Await stream.WriteAsync(Encoding.UTF8.GetBytes("[]"))
+            Await stream.WriteAsync(Encoding.UTF8.GetBytes("[]"), 0, 2)
             Return
         End If
 
