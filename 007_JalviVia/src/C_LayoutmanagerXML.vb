@@ -566,6 +566,12 @@ Public Class C_LayoutmanagerXML
         End If
 
     End Function
+    Public Function LoadUctDX(ByRef pUctByRef As DevExpress.XtraEditors.XtraUserControl, ByVal pName As String) As Boolean
+        Return LoadUctDX(pUctByRef, pName, New DevExpress.XtraGrid.GridControl() {})
+    End Function
+    Public Sub SaveUctDX(ByRef pUcByRef As DevExpress.XtraEditors.XtraUserControl, Optional ByVal pName As String = "")
+        SaveUctDX(pUcByRef, pName, New DevExpress.XtraGrid.GridControl() {})
+    End Sub
     ''' <summary>
     ''' WindowState is always stored as Normal for user controls.
     ''' </summary>
@@ -777,6 +783,7 @@ Public Class C_LayoutmanagerXML
                 settings.TypeNameHandling = TypeNameHandling.Auto
                 settings.Converters = New List(Of JsonConverter)({New MemoryStreamJsonConverter()})
                 Dim json = System.Text.Encoding.UTF8.GetString(stream.ToArray())
+                If Not HasOnlyStateInfoTypes(json) Then Return Nothing
                 Dim state = JsonConvert.DeserializeObject(Of FormStateInfo)(json, settings)
                 Return state
             End Using
@@ -784,6 +791,26 @@ Public Class C_LayoutmanagerXML
             Return Nothing
 
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Check that every type name in the json is one of the state info types
+    ''' </summary>
+    Private Shared Function HasOnlyStateInfoTypes(pJson As String) As Boolean
+        Dim knownTypes As Type() = {GetType(FormStateInfo), GetType(ControlStateInfo), GetType(GridViewStateInfo),
+                                    GetType(SplitterContainerStateInfo), GetType(XtraTabStateInfo), GetType(UcHelpStateInfo)}
+        Dim root = TryCast(Newtonsoft.Json.Linq.JToken.Parse(pJson), Newtonsoft.Json.Linq.JContainer)
+        If root Is Nothing Then Return True
+        For Each prop As Newtonsoft.Json.Linq.JProperty In root.Descendants().OfType(Of Newtonsoft.Json.Linq.JProperty)()
+            If prop.Name <> "$type" Then Continue For
+            If prop.Value.Type <> Newtonsoft.Json.Linq.JTokenType.String Then Return False
+            Dim parts = prop.Value.ToString().Split(","c)
+            If parts.Length <> 2 Then Return False
+            Dim typeName = parts(0).Trim()
+            Dim assemblyName = parts(1).Trim()
+            If Not knownTypes.Any(Function(t) t.FullName = typeName AndAlso t.Assembly.GetName().Name = assemblyName) Then Return False
+        Next
+        Return True
     End Function
 
     ' Load FormStateInfo from filename

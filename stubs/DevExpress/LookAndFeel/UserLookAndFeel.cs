@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.LookAndFeel.UserLookAndFeel.
+namespace DevExpress.LookAndFeel
+{
+    /// <summary>Look and feel settings of a control; skins are not drawn by the stand-in.</summary>
+    public class UserLookAndFeel
+    {
+        public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
+        public string SkinName { get; set; } = "";
+        public bool UseDefaultLookAndFeel { get; set; } = true;
+        public void SetSkinStyle(string skinName) { SkinName = skinName; }
+    }
+}

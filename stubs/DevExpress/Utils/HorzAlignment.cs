@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.HorzAlignment.
+namespace DevExpress.Utils
+{
+    public enum HorzAlignment { Default, Near, Center, Far }
+}

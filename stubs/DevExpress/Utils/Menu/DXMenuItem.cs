@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.Menu.DXMenuItem.
+using System;
+
+namespace DevExpress.Utils.Menu
+{
+    public class DXMenuItem
+    {
+        public DXMenuItem() { }
+        public DXMenuItem(string caption) { Caption = caption; }
+        public DXMenuItem(string caption, EventHandler click) : this(caption) { if (click != null) Click += click; }
+
+        public string Caption { get; set; }
+        public object Tag { get; set; }
+        public bool Visible { get; set; } = true;
+        public bool Enabled { get; set; } = true;
+        public event EventHandler Click;
+
+        public void OnClick() { Click?.Invoke(this, EventArgs.Empty); }
+    }
+}

@@ -1,0 +1,24 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.Menu.DXPopupMenu.
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils.Menu
+{
+    public class DXPopupMenu : DXSubMenuItem
+    {
+        /// <summary>Shows the visible items as a context menu; a click runs the item's Click.</summary>
+        public void ShowPopup(Control control, Point pos)
+        {
+            var strip = new ContextMenuStrip();
+            foreach (DXMenuItem item in Items)
+            {
+                if (!item.Visible) continue;
+                var it = item;
+                var mi = new ToolStripMenuItem(item.Caption) { Enabled = item.Enabled };
+                mi.Click += (s, e) => it.OnClick();
+                strip.Items.Add(mi);
+            }
+            if (strip.Items.Count > 0) strip.Show(control, pos);
+        }
+    }
+}

@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.Widget.Document.
+using System.Windows.Forms;
+
+namespace DevExpress.XtraBars.Docking2010.Views.Widget
+{
+    /// <summary>A widget document: the control it shows, maximized or not.</summary>
+    public class Document : System.ComponentModel.Component
+    {
+        public Control Control { get; set; }
+        public Control MaximizedControl { get; set; }
+        public string Caption { get; set; }
+    }
+}

@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.AutoFilterCondition.
+namespace DevExpress.XtraGrid
+{
+    public enum AutoFilterCondition { Default, Like, Equals, Contains, BeginsWith }
+}

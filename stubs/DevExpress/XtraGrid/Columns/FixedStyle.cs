@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Columns.FixedStyle.
+namespace DevExpress.XtraGrid.Columns
+{
+    public enum FixedStyle { None, Left, Right }
+}

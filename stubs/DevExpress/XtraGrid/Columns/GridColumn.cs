@@ -1,0 +1,72 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Columns.GridColumn.
+using DevExpress.Data;
+using DevExpress.Utils;
+using DevExpress.XtraGrid.Views.Base;
+
+namespace DevExpress.XtraGrid.Columns
+{
+    /// <summary>A column of a view: the field it shows, its place, width and visibility, sorting and filter.</summary>
+    public class GridColumn
+    {
+        int width = 75, visibleIndex = -1, sortIndex = -1, groupIndex = -1;
+        ColumnSortOrder sortOrder;
+        ColumnFilterInfo filterInfo = ColumnFilterInfo.Empty;
+        string caption = "";
+
+        public ColumnView View { get; internal set; }
+        public string Name { get; set; } = "";
+        public string FieldName { get; set; } = "";
+        public object Tag { get; set; }
+        public string Caption { get { return caption; } set { caption = value ?? ""; Changed(); } }
+        public string GetCaption() { return caption != "" ? caption : FieldName; }
+
+        public int AbsoluteIndex { get { return View == null ? -1 : View.Columns.IndexOf(this); } }
+        public int Width { get { return width; } set { width = System.Math.Max(MinWidth, value); Changed(); } }
+        public int MinWidth { get; set; } = 20;
+        public int VisibleWidth { get { return Visible ? width : 0; } }
+        public void BestFit() { Width = System.Math.Max(MinWidth, GetCaption().Length * 8 + 16); }
+
+        public bool Visible
+        {
+            get { return visibleIndex >= 0; }
+            set
+            {
+                if (value == Visible) return;
+                if (View == null) { visibleIndex = value ? 0 : -1; return; }
+                VisibleIndex = value ? View.VisibleColumns.Count : -1;
+            }
+        }
+        /// <summary>Place among the visible columns; -1 hides the column. The others move up or down.</summary>
+        public int VisibleIndex
+        {
+            get { return visibleIndex; }
+            set
+            {
+                if (View == null) { visibleIndex = value; return; }
+                View.SetVisibleIndex(this, value);
+            }
+        }
+        internal void SetVisibleIndexCore(int value) { visibleIndex = value; }
+
+        public int SortIndex { get { return sortIndex; } set { sortIndex = value; Changed(); } }
+        public ColumnSortOrder SortOrder
+        {
+            get { return sortOrder; }
+            set { sortOrder = value; if (value == ColumnSortOrder.None) sortIndex = -1; else if (sortIndex < 0) sortIndex = 0; Changed(); }
+        }
+        public int GroupIndex { get { return groupIndex; } set { groupIndex = value; Changed(); } }
+        public ColumnFilterInfo FilterInfo { get { return filterInfo; } set { filterInfo = value ?? ColumnFilterInfo.Empty; Changed(); } }
+        public ColumnFilterMode FilterMode { get; set; }
+        public FixedStyle Fixed { get; set; }
+
+        public GridColumnSummaryItemCollection Summary { get; } = new GridColumnSummaryItemCollection();
+        public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
+        public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
+        public FormatInfo DisplayFormat { get; } = new FormatInfo();
+        public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
+        public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
+        public DevExpress.XtraEditors.Repository.RepositoryItem ColumnEdit { get; set; }
+
+        void Changed() { if (View != null) View.LayoutChanged(); }
+    }
+}

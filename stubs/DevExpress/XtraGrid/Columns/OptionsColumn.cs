@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Columns.OptionsColumn.
+namespace DevExpress.XtraGrid.Columns
+{
+    public class OptionsColumn
+    {
+        public bool AllowEdit { get; set; } = true;
+        public bool AllowFocus { get; set; } = true;
+        public bool ReadOnly { get; set; }
+        public bool TabStop { get; set; } = true;
+        public bool AllowMove { get; set; } = true;
+    }
+}

@@ -1,0 +1,11 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Localization.GridStringId.
+namespace DevExpress.XtraGrid.Localization
+{
+    /// <summary>Ids of the grid's menu items (the Tag of a column menu item).</summary>
+    public enum GridStringId
+    {
+        MenuColumnSortAscending = 30,
+        MenuColumnSortDescending = 31,
+        MenuColumnClearSorting = 32
+    }
+}

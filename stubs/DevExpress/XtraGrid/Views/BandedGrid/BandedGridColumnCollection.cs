@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumnCollection.
+using DevExpress.XtraGrid.Views.Base;
+
+namespace DevExpress.XtraGrid.Views.BandedGrid
+{
+    public class BandedGridColumnCollection : DevExpress.XtraGrid.Columns.GridColumnCollection
+    {
+        public BandedGridColumnCollection(ColumnView view) : base(view) { }
+    }
+}

@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.BandedGrid.BandedGridView.
+using DevExpress.XtraGrid.Columns;
+
+namespace DevExpress.XtraGrid.Views.BandedGrid
+{
+    public class BandedGridView : DevExpress.XtraGrid.Views.Grid.GridView
+    {
+        public BandedGridView() { }
+        public BandedGridView(GridControl grid) : base(grid) { }
+        protected override GridColumnCollection CreateColumnCollection() { return new BandedGridColumnCollection(this); }
+        public override GridColumn CreateColumn() { return new BandedGridColumn(); }
+        public void SetColumnWidth(GridColumn column, int width) { if (column != null) column.Width = width; }
+    }
+}

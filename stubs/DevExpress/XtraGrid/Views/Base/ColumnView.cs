@@ -1,0 +1,164 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.ColumnView.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Data;
+using System.Linq;
+using System.Xml.Linq;
+using DevExpress.Data;
+using DevExpress.XtraGrid.Columns;
+
+namespace DevExpress.XtraGrid.Views.Base
+{
+    /// <summary>A view with columns over the rows of the grid's DataSource.</summary>
+    public class ColumnView : BaseView
+    {
+        int focusedRowHandle;
+
+        public ColumnView() { Columns = CreateColumnCollection(); ActiveFilter = new ViewFilter(this); }
+        protected virtual GridColumnCollection CreateColumnCollection() { return new GridColumnCollection(this); }
+
+        public GridColumnCollection Columns { get; private set; }
+        public ViewFilter ActiveFilter { get; private set; }
+        public virtual GridColumn CreateColumn() { return new GridColumn(); }
+
+        /// <summary>The visible columns in their order.</summary>
+        public IList<GridColumn> VisibleColumns { get { return Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList(); } }
+
+        internal void SetVisibleIndex(GridColumn column, int index)
+        {
+            var list = VisibleColumns.Where(c => c != column).ToList();
+            if (index >= 0) list.Insert(Math.Min(index, list.Count), column);
+            else column.SetVisibleIndexCore(-1);
+            for (int i = 0; i < list.Count; i++) list[i].SetVisibleIndexCore(i);
+            LayoutChanged();
+        }
+
+        /// <summary>Makes a visible column for every field of the DataSource.</summary>
+        public void PopulateColumns() { PopulateColumns(GridControl == null ? null : GridControl.DataSource); }
+        public void PopulateColumns(object dataSource)
+        {
+            BeginUpdate();
+            Columns.Clear();
+            foreach (PropertyDescriptor pd in System.Windows.Forms.ListBindingHelper.GetListItemProperties(dataSource))
+            {
+                var c = CreateColumn();
+                c.FieldName = pd.Name;
+                c.Name = "col" + pd.Name;
+                Columns.Add(c);
+                c.Visible = true;
+            }
+            EndUpdate();
+        }
+
+        // Rows: a row handle is the index of the row in the DataSource's list.
+        internal IList DataList
+        {
+            get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : System.Windows.Forms.ListBindingHelper.GetList(src) as IList; }
+        }
+        public int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
+        public int DataRowCount { get { return RowCount; } }
+        public int GetRowHandle(int listSourceIndex) { return listSourceIndex; }
+        public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
+        public object GetRow(int rowHandle) { return IsValidRowHandle(rowHandle) ? DataList[rowHandle] : null; }
+        public DataRow GetDataRow(int rowHandle) { var v = GetRow(rowHandle) as DataRowView; return v == null ? null : v.Row; }
+        public object GetRowCellValue(int rowHandle, GridColumn column) { return column == null ? null : GetRowCellValue(rowHandle, column.FieldName); }
+        public object GetRowCellValue(int rowHandle, string fieldName)
+        {
+            var row = GetRow(rowHandle);
+            if (row == null) return null;
+            var pd = TypeDescriptor.GetProperties(row).Find(fieldName, true);
+            return pd == null ? null : pd.GetValue(row);
+        }
+        /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
+        public void SetRowCellValue(int rowHandle, GridColumn column, object value)
+        {
+            var row = GetRow(rowHandle);
+            if (row == null || column == null) return;
+            var pd = TypeDescriptor.GetProperties(row).Find(column.FieldName, true);
+            if (pd != null) pd.SetValue(row, value ?? DBNull.Value);
+            if (GridControl != null) GridControl.RefreshData();
+        }
+
+        public event FocusedRowChangedEventHandler FocusedRowChanged;
+        /// <summary>The focused row, as the grid reports it.</summary>
+        public int FocusedRowHandle
+        {
+            get { return focusedRowHandle; }
+            set
+            {
+                if (RowCount == 0) value = 0; else value = Math.Max(0, Math.Min(RowCount - 1, value));
+                if (value == focusedRowHandle) return;
+                int prev = focusedRowHandle;
+                focusedRowHandle = value;
+                if (GridControl != null) GridControl.FocusRow(value);
+                if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, value));
+            }
+        }
+        internal void SetFocusedRowFromGrid(int value) { if (value >= 0) FocusedRowHandle = value; }
+        public void MoveBy(int delta) { FocusedRowHandle = FocusedRowHandle + delta; }
+        public GridColumn FocusedColumn { get; set; }
+
+        public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }
+        public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }
+        public void ShowEditor() { if (GridControl != null) GridControl.ShowEditor(FocusedRowHandle, FocusedColumn); }
+        public void CloseEditor() { if (GridControl != null) GridControl.CloseEditor(); }
+
+        /// <summary>The column filters joined by "And", e.g. "[Name] = 'abc' And [Qty] = '5'".</summary>
+        public string ActiveFilterString
+        {
+            get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
+        }
+        public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
+        public void ClearSorting() { BeginUpdate(); foreach (var c in Columns) c.SortOrder = ColumnSortOrder.None; EndUpdate(); }
+        public void ClearSelection() { if (GridControl != null) GridControl.ClearSelection(); }
+        /// <summary>Column errors are not kept by this stand-in, so there are none to clear.</summary>
+        public void ClearColumnErrors() { }
+        /// <summary>The print document is made when printing, so nothing is cached to clear.</summary>
+        public void ClearDocument() { }
+
+        protected override XElement SaveLayoutCore()
+        {
+            var cols = new XElement("Columns");
+            foreach (var c in Columns) cols.Add(SaveColumn(c));
+            return new XElement("XtraSerializer", new XAttribute("version", "1.0"), new XAttribute("View", GetType().Name), cols);
+        }
+        protected virtual XElement SaveColumn(GridColumn c)
+        {
+            return new XElement("Column",
+                new XAttribute("Name", c.Name ?? ""), new XAttribute("FieldName", c.FieldName ?? ""),
+                new XAttribute("VisibleIndex", c.VisibleIndex), new XAttribute("Width", c.Width),
+                new XAttribute("Caption", c.Caption), new XAttribute("SortOrder", c.SortOrder),
+                new XAttribute("SortIndex", c.SortIndex), new XAttribute("GroupIndex", c.GroupIndex),
+                new XAttribute("Filter", c.FilterInfo.FilterString));
+        }
+        /// <summary>Applies saved position, width, visibility, sorting and filter to the columns of the same name (or field).</summary>
+        protected override void RestoreLayoutCore(XElement root)
+        {
+            BeginUpdate();
+            try
+            {
+                var saved = root.Element("Columns");
+                if (saved == null) return;
+                var order = new List<Tuple<GridColumn, int>>();
+                foreach (var e in saved.Elements("Column"))
+                {
+                    string name = (string)e.Attribute("Name"), field = (string)e.Attribute("FieldName");
+                    var c = (!string.IsNullOrEmpty(name) ? Columns.ColumnByName(name) : null) ?? Columns.ColumnByFieldName(field);
+                    if (c == null) continue;
+                    c.Width = (int)e.Attribute("Width");
+                    c.Caption = (string)e.Attribute("Caption") ?? c.Caption;
+                    c.SortOrder = (ColumnSortOrder)Enum.Parse(typeof(ColumnSortOrder), (string)e.Attribute("SortOrder") ?? "None");
+                    c.SortIndex = (int?)e.Attribute("SortIndex") ?? -1;
+                    c.GroupIndex = (int?)e.Attribute("GroupIndex") ?? -1;
+                    c.FilterInfo = new ColumnFilterInfo((string)e.Attribute("Filter"));
+                    order.Add(Tuple.Create(c, (int)e.Attribute("VisibleIndex")));
+                }
+                foreach (var t in order) t.Item1.SetVisibleIndexCore(-1);
+                foreach (var t in order.Where(t => t.Item2 >= 0).OrderBy(t => t.Item2)) t.Item1.VisibleIndex = t.Item2;
+            }
+            finally { EndUpdate(); }
+        }
+    }
+}

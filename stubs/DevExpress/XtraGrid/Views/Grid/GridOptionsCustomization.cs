@@ -1,0 +1,11 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsCustomization.
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsCustomization
+    {
+        public bool AllowSort { get; set; } = true;
+        public bool AllowFilter { get; set; } = true;
+        public bool AllowColumnMoving { get; set; } = true;
+        public bool AllowQuickHideColumns { get; set; } = true;
+    }
+}

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsMenu.
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsMenu
+    {
+        public bool EnableColumnMenu { get; set; } = true;
+    }
+}

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsView.
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsView
+    {
+        public bool ShowGroupPanel { get; set; } = true;
+        public bool ShowAutoFilterRow { get; set; }
+        public bool ColumnAutoWidth { get; set; } = true;
+    }
+}
