@@ -1,6 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.GridControl.
 using System;
 using System.Collections.ObjectModel;
+using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using DevExpress.XtraGrid.Columns;
@@ -10,46 +11,25 @@ using DevExpress.XtraGrid.Views.Grid;
 namespace DevExpress.XtraGrid
 {
     /// <summary>
-    /// Shows the rows of its DataSource in the visible columns of its main view (a DataGridView inside)
-    /// and keeps the focused row of the view in step with the grid's current row.
+    /// Draws the rows of its DataSource in the visible columns of its main view (a header line, then
+    /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
+    /// child controls, but a text box while a cell is edited.
     /// </summary>
-    public class GridControl : UserControl
+    public class GridControl : Control
     {
-        readonly DataGridView grid;
         BaseView mainView;
         object dataSource;
-        bool refreshing;
+        int topRow;
+        TextBox editor;
+        GridColumn editColumn;
+        int editRow;
 
         public GridControl()
         {
-            grid = new DataGridView
-            {
-                Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false,
-                AllowUserToDeleteRows = false, RowHeadersVisible = false, Name = "gridCore",
-                SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            };
-            grid.CurrentCellChanged += (s, e) =>
-            {
-                if (!refreshing && grid.CurrentCell != null && MainView is ColumnView)
-                    ((ColumnView)MainView).SetFocusedRowFromGrid(grid.CurrentCell.RowIndex);
-            };
-            grid.ColumnHeaderMouseClick += (s, e) =>
-            {
-                var view = MainView as GridView;
-                if (e.Button != MouseButtons.Right || view == null) return;
-                var column = view.VisibleColumns.ElementAtOrDefault(e.ColumnIndex);
-                var menu = view.RaiseColumnMenu(column);
-                if (menu != null) menu.ShowPopup(grid, grid.PointToClient(Cursor.Position));
-            };
-            grid.ColumnWidthChanged += (s, e) =>
-            {
-                var view = MainView as ColumnView;
-                if (refreshing || view == null) return;
-                var column = view.VisibleColumns.ElementAtOrDefault(e.Column.Index);
-                if (column != null && column.Width != e.Column.Width) column.Width = e.Column.Width;
-            };
-            Controls.Add(grid);
             Views = new Collection<BaseView>();
+            DoubleBuffered = true;
+            SetStyle(ControlStyles.Selectable, true);
+            BackColor = SystemColors.Window;
         }
 
         public Collection<BaseView> Views { get; private set; }
@@ -57,11 +37,7 @@ namespace DevExpress.XtraGrid
 
         public BaseView MainView
         {
-            get
-            {
-                if (mainView == null) MainView = new GridView();
-                return mainView;
-            }
+            get { if (mainView == null) MainView = new GridView(); return mainView; }
             set
             {
                 mainView = value;
@@ -87,56 +63,118 @@ namespace DevExpress.XtraGrid
             }
         }
 
-        /// <summary>Rebuilds the shown columns from the visible columns of the main view.</summary>
-        internal void RefreshView()
-        {
-            var view = mainView as ColumnView;
-            if (view == null || view.IsUpdateLocked) return;
-            refreshing = true;
-            try
-            {
-                grid.DataSource = null;
-                grid.Columns.Clear();
-                foreach (var c in view.VisibleColumns)
-                {
-                    var col = new DataGridViewTextBoxColumn
-                    {
-                        Name = string.IsNullOrEmpty(c.Name) ? c.FieldName : c.Name, DataPropertyName = c.FieldName,
-                        HeaderText = c.GetCaption(), Width = c.Width, ReadOnly = c.OptionsColumn.ReadOnly || !c.OptionsColumn.AllowEdit
-                    };
-                    if (c.DisplayFormat.FormatType != DevExpress.Utils.FormatType.None) col.DefaultCellStyle.Format = c.DisplayFormat.FormatString;
-                    grid.Columns.Add(col);
-                }
-                grid.DataSource = dataSource;
-            }
-            finally { refreshing = false; }
-            FocusRow(view.FocusedRowHandle);
-        }
-        internal void RefreshData() { grid.Refresh(); }
+        ColumnView View { get { return mainView as ColumnView; } }
+        int RowHeight { get { return Font.Height + 6; } }
+        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
 
+        internal void RefreshView() { Invalidate(); }
+        internal void RefreshData() { Invalidate(); }
         internal void FocusRow(int rowHandle)
         {
-            if (rowHandle < 0 || rowHandle >= grid.Rows.Count || grid.Columns.Count == 0) return;
-            refreshing = true;
-            try { grid.CurrentCell = grid.Rows[rowHandle].Cells[0]; } catch (InvalidOperationException) { }
-            finally { refreshing = false; }
+            if (rowHandle < topRow) topRow = Math.Max(0, rowHandle);
+            else if (rowHandle >= topRow + VisibleRowCount) topRow = rowHandle - VisibleRowCount + 1;
+            Invalidate();
         }
-        internal bool IsEditing { get { return grid.IsCurrentCellInEditMode; } }
-        internal void ShowEditor(int rowHandle, GridColumn column)
-        {
-            var view = MainView as ColumnView;
-            int ci = view == null || column == null ? -1 : view.VisibleColumns.IndexOf(column);
-            if (ci < 0 || rowHandle < 0 || rowHandle >= grid.Rows.Count) return;
-            if (!column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
-            grid.CurrentCell = grid.Rows[rowHandle].Cells[ci];
-            grid.BeginEdit(false);
-        }
-        internal void CloseEditor() { grid.EndEdit(); }
-        internal void ClearSelection() { grid.ClearSelection(); }
-
+        internal void ClearSelection() { Invalidate(); }
         public void RefreshDataSource() { RefreshView(); }
         public void ForceInitialize() { RefreshView(); }
         public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
         public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
+
+        Rectangle CellBounds(int rowHandle, GridColumn column)
+        {
+            int x = 0;
+            foreach (var c in View.VisibleColumns) { if (c == column) break; x += c.Width; }
+            return new Rectangle(x, (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            var view = View;
+            if (view == null) return;
+            var g = e.Graphics;
+            var cols = view.VisibleColumns;
+            int x = 0;
+            foreach (var c in cols)
+            {
+                var r = new Rectangle(x, 0, c.Width, RowHeight);
+                g.FillRectangle(SystemBrushes.Control, r);
+                g.DrawRectangle(SystemPens.ControlDark, r);
+                TextRenderer.DrawText(g, c.GetCaption(), Font, r, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
+                x += c.Width;
+            }
+            for (int row = topRow; row < Math.Min(view.RowCount, topRow + VisibleRowCount); row++)
+            {
+                int y = (row - topRow + 1) * RowHeight;
+                bool focused = row == view.FocusedRowHandle;
+                if (focused) g.FillRectangle(SystemBrushes.Highlight, 0, y, x, RowHeight);
+                int cx = 0;
+                foreach (var c in cols)
+                {
+                    var r = new Rectangle(cx, y, c.Width, RowHeight);
+                    string text = c.DisplayFormat.GetDisplayText(view.GetRowCellValue(row, c));
+                    var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
+                        (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
+                    TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : ForeColor, flags);
+                    cx += c.Width;
+                }
+            }
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            base.OnMouseDown(e);
+            Focus();
+            var view = View;
+            if (view == null) return;
+            if (e.Y < RowHeight)
+            {
+                var gridView = view as GridView;
+                if (e.Button != MouseButtons.Right || gridView == null) return;
+                int x = 0;
+                GridColumn column = null;
+                foreach (var c in view.VisibleColumns) { if (e.X < x + c.Width) { column = c; break; } x += c.Width; }
+                var menu = gridView.RaiseColumnMenu(column);
+                if (menu != null) menu.ShowPopup(this, e.Location);
+                return;
+            }
+            int row = topRow + e.Y / RowHeight - 1;
+            if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+        }
+
+        protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            base.OnKeyDown(e);
+            if (View == null) return;
+            if (e.KeyCode == Keys.Down) View.MoveBy(1);
+            else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
+        }
+
+        // Editing: a text box over the cell; its text is written back when the editor closes.
+        internal bool IsEditing { get { return editor != null; } }
+        internal void ShowEditor(int rowHandle, GridColumn column)
+        {
+            var view = View;
+            if (view == null || column == null || !view.IsValidRowHandle(rowHandle) || !column.Visible) return;
+            if (!column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
+            CloseEditor();
+            editColumn = column; editRow = rowHandle;
+            editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
+            editor.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) CloseEditor(); };
+            editor.Leave += (s, e) => CloseEditor();
+            Controls.Add(editor);
+        }
+        internal void CloseEditor()
+        {
+            if (editor == null) return;
+            var box = editor;
+            editor = null;
+            if (View != null && box.Text != Convert.ToString(View.GetRowCellValue(editRow, editColumn)))
+                View.SetRowCellValue(editRow, editColumn, box.Text);
+            Controls.Remove(box);
+            box.Dispose();
+        }
     }
 }

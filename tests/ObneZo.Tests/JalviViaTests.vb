@@ -1,0 +1,94 @@
+Imports System.IO
+Imports DevExpress.Data
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Grid
+Imports JalviVia
+Imports Xunit
+
+Public Class JalviViaTests
+
+    Private Shared Function NewGrid() As GridControl
+        Dim dt As New DataTable
+        dt.Columns.Add("ID", GetType(Integer))
+        dt.Columns.Add("NAME", GetType(String))
+        dt.Columns.Add("MENGE", GetType(Decimal))
+        dt.Rows.Add(1, "Eiche", 12.5D)
+        dt.Rows.Add(2, "Buche", 7D)
+        Dim gc As New GridControl With {.Name = "gcTest"}
+        gc.DataSource = dt
+        Return gc
+    End Function
+
+    <Fact>
+    Public Sub UserControlLayout_SavedAndRestored()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Using uc As New DevExpress.XtraEditors.XtraUserControl With {.Name = "ucTest"}
+            Dim gc = NewGrid()
+            uc.Controls.Add(gc)
+            Dim gv = CType(gc.MainView, GridView)
+            gv.Columns("MENGE").VisibleIndex = 0
+            gv.Columns("NAME").Width = 140
+            Call New C_LayoutmanagerXML(dir).SaveUctDX(uc, "ucTest", {gc})
+
+            gv.Columns("ID").VisibleIndex = 0
+            gv.Columns("NAME").Width = 60
+            Assert.True(New C_LayoutmanagerXML(dir).LoadUctDX(uc, "ucTest", {gc}))
+
+            Assert.Equal(140, gv.Columns("NAME").Width)
+            Assert.Equal(0, gv.Columns("MENGE").VisibleIndex)
+            Assert.Equal(New String() {"MENGE", "ID", "NAME"}, gv.VisibleColumns.Select(Function(c) c.FieldName).ToArray())
+        End Using
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub LoadUct_WithoutPositionFile_ReturnsFalse()
+        Using uc As New DevExpress.XtraEditors.XtraUserControl With {.Name = "ucNone"}
+            Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(dir)
+            Assert.False(New C_LayoutmanagerXML(dir).LoadUctDX(uc, "ucNone"))
+            Directory.Delete(dir, True)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GridSettings_RestoreColumnSettings_RenamesFilterToField()
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            gv.Columns("NAME").SortOrder = ColumnSortOrder.Descending
+            gv.Columns("NAME").Width = 111
+            gv.Columns("NAME").FilterInfo = New ColumnFilterInfo("[OLDNAME] = 'Eiche'")
+            gv.Columns("ID").Fixed = FixedStyle.Left
+            Dim settings As New C_GridSettings(gv)
+            settings.StoreColumnSettings(False)
+
+            gv.Columns("NAME").SortOrder = ColumnSortOrder.None
+            gv.Columns("NAME").Width = 50
+            gv.Columns("NAME").FilterInfo = ColumnFilterInfo.Empty
+            gv.Columns("ID").Fixed = FixedStyle.Right
+            settings.RestoreColumnSettings(False)
+
+            Assert.Equal(ColumnSortOrder.Descending, gv.Columns("NAME").SortOrder)
+            Assert.Equal(111, gv.Columns("NAME").Width)
+            Assert.Equal("[NAME] = 'Eiche'", gv.Columns("NAME").FilterInfo.FilterString)
+            Assert.Equal(FixedStyle.Left, gv.Columns("ID").Fixed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GridViewMenu_SetValue_LocksAndGivesBackOwnSettings()
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            gv.OptionsCustomization.AllowFilter = False
+            Dim menu As New C_GridView_Menu(gv)
+            menu.SetValue(False)
+            Assert.False(gv.OptionsCustomization.AllowSort)
+            Assert.False(gv.Columns("ID").OptionsFilter.AllowAutoFilter)
+            menu.SetValue(True)
+            Assert.True(gv.OptionsCustomization.AllowSort)
+            Assert.False(gv.OptionsCustomization.AllowFilter)
+        End Using
+    End Sub
+End Class
