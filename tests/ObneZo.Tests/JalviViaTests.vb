@@ -91,4 +91,29 @@ Public Class JalviViaTests
             Assert.False(gv.OptionsCustomization.AllowFilter)
         End Using
     End Sub
+
+    Private Class ClickableGrid
+        Inherits GridControl
+        Public Sub RightClickHeader()
+            OnMouseDown(New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub GridViewMenu_Locked_HidesColumnMenuItems()
+        Using gc As New ClickableGrid
+            gc.DataSource = NewGrid().DataSource
+            Dim gv = CType(gc.MainView, GridView)
+            Dim menu As New C_GridView_Menu(gv)
+            Dim shown As DevExpress.XtraGrid.Menu.GridViewMenu = Nothing
+            AddHandler gv.PopupMenuShowing, Sub(s, e) shown = e.Menu
+            menu.SetValue(False)
+            gc.RightClickHeader()
+            Assert.NotNull(shown)
+            Assert.All(shown.Items.Cast(Of DevExpress.Utils.Menu.DXMenuItem)(), Sub(i) Assert.False(i.Visible))
+            menu.SetValue(True)
+            gc.RightClickHeader()
+            Assert.True(shown.Items(0).Visible)
+        End Using
+    End Sub
 End Class

@@ -1,5 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.Utils.FormatInfo.
 using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
 
 namespace DevExpress.Utils
 {
@@ -7,21 +10,13 @@ namespace DevExpress.Utils
     {
         public FormatType FormatType { get; set; }
         public string FormatString { get; set; } = "";
-
-        public void Assign(FormatInfo source)
+        /// <summary>Formats a value with FormatString.</summary>
+        public string GetDisplayText(object val)
         {
-            if (source == null) return;
-            FormatType = source.FormatType;
-            FormatString = source.FormatString;
-        }
-
-        /// <summary>Formats a value with FormatString, as the cell text shows it.</summary>
-        public string GetDisplayText(object value)
-        {
-            if (value == null || value is DBNull) return "";
-            if (FormatType == FormatType.None || string.IsNullOrEmpty(FormatString) || !(value is IFormattable)) return Convert.ToString(value);
-            string f = FormatString.Contains("{") ? FormatString : "{0:" + FormatString + "}";
-            return string.Format(f, value);
+            if (val == null || val is DBNull) return "";
+            if (FormatType != FormatType.None && !string.IsNullOrEmpty(FormatString) && val is IFormattable)
+                return ((IFormattable)val).ToString(FormatString, null);
+            return val.ToString();
         }
     }
 }

@@ -1,22 +1,25 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItem.
-using DevExpress.Utils;
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors.Repository
 {
-    /// <summary>Editor settings shared by the cells of a grid column.</summary>
-    public class RepositoryItem : System.ComponentModel.Component
+    public class RepositoryItem : Component, ISupportInitialize
     {
-        public string Name { get; set; } = "";
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceReadOnly { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceFocused { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDisabled { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.FormatInfo DisplayFormat { get; } = new DevExpress.Utils.FormatInfo();
+        public DevExpress.Utils.FormatInfo EditFormat { get; } = new DevExpress.Utils.FormatInfo();
         public bool AutoHeight { get; set; } = true;
-        public bool ReadOnly { get; set; }
-        public bool AllowFocused { get; set; } = true;
-        public bool AllowMouseWheel { get; set; } = true;
-        public string NullText { get; set; } = "";
-        public FormatInfo DisplayFormat { get; } = new FormatInfo();
-        public FormatInfo EditFormat { get; } = new FormatInfo();
-        public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceReadOnly { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
+        public virtual bool ReadOnly { get; set; }
+        public ExportMode ExportMode { get; set; }
+        public bool AllowHtmlDraw { get; set; }
+        public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
+        public void BeginInit() { }
+        public void EndInit() { }
     }
 }

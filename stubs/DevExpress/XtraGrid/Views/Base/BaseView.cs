@@ -6,11 +6,11 @@ using DevExpress.Utils;
 namespace DevExpress.XtraGrid.Views.Base
 {
     /// <summary>A view of a GridControl; its layout is saved and restored as XML.</summary>
-    public abstract class BaseView : System.ComponentModel.Component
+    public class BaseView : System.ComponentModel.Component
     {
         int lockUpdate;
 
-        public GridControl GridControl { get; internal set; }
+        public GridControl GridControl { get; set; }
         public string Name { get; set; } = "";
 
         public virtual void BeginUpdate() { lockUpdate++; }
@@ -19,8 +19,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Shows the view's current columns in its grid, unless updates are locked.</summary>
         public virtual void LayoutChanged() { if (lockUpdate == 0 && GridControl != null) GridControl.RefreshView(); }
 
-        protected abstract XElement SaveLayoutCore();
-        protected abstract void RestoreLayoutCore(XElement root);
+        protected virtual XElement SaveLayoutCore() { return new XElement("XtraSerializer"); }
+        protected virtual void RestoreLayoutCore(XElement root) { }
 
         public void SaveLayoutToStream(Stream stream) { SaveLayoutToStream(stream, OptionsLayoutBase.FullLayout); }
         public void SaveLayoutToStream(Stream stream, OptionsLayoutBase options) { new XDocument(SaveLayoutCore()).Save(stream); }
