@@ -1,0 +1,180 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.GridControl.
+using System;
+using System.Collections.ObjectModel;
+using System.Drawing;
+using System.Linq;
+using System.Windows.Forms;
+using DevExpress.XtraGrid.Columns;
+using DevExpress.XtraGrid.Views.Base;
+using DevExpress.XtraGrid.Views.Grid;
+
+namespace DevExpress.XtraGrid
+{
+    /// <summary>
+    /// Draws the rows of its DataSource in the visible columns of its main view (a header line, then
+    /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
+    /// child controls, but a text box while a cell is edited.
+    /// </summary>
+    public class GridControl : Control
+    {
+        BaseView mainView;
+        object dataSource;
+        int topRow;
+        TextBox editor;
+        GridColumn editColumn;
+        int editRow;
+
+        public GridControl()
+        {
+            Views = new Collection<BaseView>();
+            DoubleBuffered = true;
+            SetStyle(ControlStyles.Selectable, true);
+            BackColor = SystemColors.Window;
+        }
+
+        public Collection<BaseView> Views { get; private set; }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+
+        public BaseView MainView
+        {
+            get { if (mainView == null) MainView = new GridView(); return mainView; }
+            set
+            {
+                mainView = value;
+                if (value == null) return;
+                value.GridControl = this;
+                if (!Views.Contains(value)) Views.Insert(0, value);
+                RefreshView();
+            }
+        }
+        public BaseView DefaultView { get { return MainView; } }
+        public ColumnView FocusedView { get { return MainView as ColumnView; } }
+
+        /// <summary>Rows to show; a view without columns gets one for every field.</summary>
+        public object DataSource
+        {
+            get { return dataSource; }
+            set
+            {
+                dataSource = value;
+                var view = MainView as ColumnView;
+                if (view != null && view.Columns.Count == 0 && value != null) view.PopulateColumns(value);
+                RefreshView();
+            }
+        }
+
+        ColumnView View { get { return mainView as ColumnView; } }
+        int RowHeight { get { return Font.Height + 6; } }
+        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
+
+        internal void RefreshView() { Invalidate(); }
+        internal void RefreshData() { Invalidate(); }
+        internal void FocusRow(int rowHandle)
+        {
+            if (rowHandle < topRow) topRow = Math.Max(0, rowHandle);
+            else if (rowHandle >= topRow + VisibleRowCount) topRow = rowHandle - VisibleRowCount + 1;
+            Invalidate();
+        }
+        internal void ClearSelection() { Invalidate(); }
+        public void RefreshDataSource() { RefreshView(); }
+        public void ForceInitialize() { RefreshView(); }
+        public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
+        public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
+
+        Rectangle CellBounds(int rowHandle, GridColumn column)
+        {
+            int x = 0;
+            foreach (var c in View.VisibleColumns) { if (c == column) break; x += c.Width; }
+            return new Rectangle(x, (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            var view = View;
+            if (view == null) return;
+            var g = e.Graphics;
+            var cols = view.VisibleColumns;
+            int x = 0;
+            foreach (var c in cols)
+            {
+                var r = new Rectangle(x, 0, c.Width, RowHeight);
+                g.FillRectangle(SystemBrushes.Control, r);
+                g.DrawRectangle(SystemPens.ControlDark, r);
+                TextRenderer.DrawText(g, c.GetCaption(), Font, r, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
+                x += c.Width;
+            }
+            for (int row = topRow; row < Math.Min(view.RowCount, topRow + VisibleRowCount); row++)
+            {
+                int y = (row - topRow + 1) * RowHeight;
+                bool focused = row == view.FocusedRowHandle;
+                if (focused) g.FillRectangle(SystemBrushes.Highlight, 0, y, x, RowHeight);
+                int cx = 0;
+                foreach (var c in cols)
+                {
+                    var r = new Rectangle(cx, y, c.Width, RowHeight);
+                    string text = c.DisplayFormat.GetDisplayText(view.GetRowCellValue(row, c));
+                    var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
+                        (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
+                    TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : ForeColor, flags);
+                    cx += c.Width;
+                }
+            }
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            base.OnMouseDown(e);
+            Focus();
+            var view = View;
+            if (view == null) return;
+            if (e.Y < RowHeight)
+            {
+                var gridView = view as GridView;
+                if (e.Button != MouseButtons.Right || gridView == null) return;
+                int x = 0;
+                GridColumn column = null;
+                foreach (var c in view.VisibleColumns) { if (e.X < x + c.Width) { column = c; break; } x += c.Width; }
+                var menu = gridView.RaiseColumnMenu(column);
+                if (menu != null) menu.ShowPopup(this, e.Location);
+                return;
+            }
+            int row = topRow + e.Y / RowHeight - 1;
+            if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+        }
+
+        protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            base.OnKeyDown(e);
+            if (View == null) return;
+            if (e.KeyCode == Keys.Down) View.MoveBy(1);
+            else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
+        }
+
+        // Editing: a text box over the cell; its text is written back when the editor closes.
+        internal bool IsEditing { get { return editor != null; } }
+        internal void ShowEditor(int rowHandle, GridColumn column)
+        {
+            var view = View;
+            if (view == null || column == null || !view.IsValidRowHandle(rowHandle) || !column.Visible) return;
+            if (!column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
+            CloseEditor();
+            editColumn = column; editRow = rowHandle;
+            editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
+            editor.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) CloseEditor(); };
+            editor.Leave += (s, e) => CloseEditor();
+            Controls.Add(editor);
+        }
+        internal void CloseEditor()
+        {
+            if (editor == null) return;
+            var box = editor;
+            editor = null;
+            if (View != null && box.Text != Convert.ToString(View.GetRowCellValue(editRow, editColumn)))
+                View.SetRowCellValue(editRow, editColumn, box.Text);
+            Controls.Remove(box);
+            box.Dispose();
+        }
+    }
+}
