@@ -9,7 +9,7 @@ Public Class C_GeoComm
     ''' Throws for null, blank or unparseable input.
     ''' </summary>
     Public Shared Function Parse(coordinate As String) As String
-        ArgumentNullException.ThrowIfNull(coordinate, NameOf(coordinate))
+        If coordinate Is Nothing Then Throw New ArgumentNullException(NameOf(coordinate))
 
         If String.IsNullOrWhiteSpace(coordinate) = True Then Throw New ArgumentException("Value was empty", NameOf(coordinate))
 
