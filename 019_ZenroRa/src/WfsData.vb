@@ -70,7 +70,7 @@ Public Class WfsData
     End Property
     Public Sub AddData(ByVal strKey As String, ByVal strValue As String)
         ' For a duplicate key, the first value is kept and the new one is dropped.
-        _data.TryAdd(strKey, strValue)
+        If Not _data.ContainsKey(strKey) Then _data.Add(strKey, strValue)
 
     End Sub
     Public Function GetData(ByVal strKey As String) As String

@@ -464,6 +464,20 @@ Public Class ucGMap
     Private Sub GMapControl1_MouseUp(sender As Object, e As MouseEventArgs) Handles gmcGMap.MouseUp
         RaiseEvent Map_MouseUp(sender, e)
     End Sub
+    ''' <summary>
+    ''' Shows the tooltips of all markers on the map always, or only on mouse over. Markers whose
+    ''' tooltip is never shown (text fields) stay as they are.
+    ''' </summary>
+    Private Sub OnTooltipVisibilityChanged(isAlwaysVisible As Boolean)
+        For Each overlay As GMapOverlay In gmcGMap.Overlays
+            For Each marker As GMapMarker In overlay.Markers
+                If marker.ToolTipMode <> MarkerTooltipMode.Never Then
+                    marker.ToolTipMode = If(isAlwaysVisible, MarkerTooltipMode.Always, MarkerTooltipMode.OnMouseOver)
+                End If
+            Next
+        Next
+        gmcGMap.Refresh()
+    End Sub
     Private Sub tsTooltip_Toggled(sender As Object, e As EventArgs) Handles tsTooltip.Toggled
         OnTooltipVisibilityChanged(tsTooltip.IsOn)
         RaiseEvent Map_TooltipVisibilityChanged(tsTooltip.IsOn)

@@ -1,9 +1,7 @@
 using System.ComponentModel;
 using System.Drawing.Design;
-using DevExpress.LookAndFeel;
 using DevExpress.Skins;
 using DevExpress.Utils;
-using DevExpress.Utils.Design;
 namespace DevExpress.XtraEditors {
     /// <summary>
     /// Image settings for a simple button; also reports the skin product and element used to skin
@@ -54,7 +52,7 @@ namespace DevExpress.XtraEditors {
             }
         }
         [
-        DefaultValue(null), Description(""), TypeConverter(typeof(ImageCollectionImagesConverter))
+        DefaultValue(null), Description("")
 ]
         public virtual object ImageList {
             get { return imageListCore; }
@@ -71,8 +69,6 @@ namespace DevExpress.XtraEditors {
         }
         [
         Description(""),
-        Editor(typeof(ImageIndexesEditor), typeof(UITypeEditor)),
-        ImageList("ImageList"),
         ]
         public override int ImageIndex {
             get {

@@ -2,15 +2,9 @@ using System;
 using System.Diagnostics;
 using System.Drawing;
 using System.Windows.Forms;
-using DevExpress.LookAndFeel;
-using DevExpress.Skins;
 using DevExpress.Utils;
-using DevExpress.Utils.Drawing;
-using DevExpress.Utils.Drawing.Helpers;
-using DevExpress.Utils.Extensions;
 namespace DevExpress.XtraSplashScreen
 {
-    using DevExpress.Utils.Layout;
     [DebuggerDisplay("ImageRotationParams(Ticks={Ticks},Duration={Duration})")]
     public readonly struct ImageRotationParams : IEquatable<ImageRotationParams>
     {

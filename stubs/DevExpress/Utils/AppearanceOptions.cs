@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.AppearanceOptions.
+using System;
+
+namespace DevExpress.Utils
+{
+    public class AppearanceOptions
+    {
+        public bool UseBackColor { get; set; }
+        public bool UseBorderColor { get; set; }
+        public bool UseForeColor { get; set; }
+        public bool UseFont { get; set; }
+        public bool UseTextOptions { get; set; }
+    }
+}

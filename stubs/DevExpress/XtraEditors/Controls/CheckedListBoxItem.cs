@@ -1,0 +1,17 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Controls.CheckedListBoxItem.
+using System;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors.Controls
+{
+    public class CheckedListBoxItem
+    {
+        public CheckedListBoxItem() { }
+        public CheckedListBoxItem(object value) { Value = value; }
+        public CheckedListBoxItem(object value, string description) { Value = value; Description = description; }
+        public object Value { get; set; }
+        public string Description { get; set; }
+        public CheckState CheckState { get; set; }
+        public override string ToString() { return Description ?? (Value == null ? "" : Value.ToString()); }
+    }
+}

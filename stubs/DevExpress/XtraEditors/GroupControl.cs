@@ -1,0 +1,17 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Controls;
+
+namespace DevExpress.XtraEditors
+{
+    public class GroupControl : Panel, ISupportInitialize
+    {
+        public new BorderStyles BorderStyle { get; set; }
+        public bool ShowCaption { get; set; } = true;
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+}

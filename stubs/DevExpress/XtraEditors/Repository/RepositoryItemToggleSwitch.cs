@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemToggleSwitch.
+using System;
+using DevExpress.Utils;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemToggleSwitch : RepositoryItem
+    {
+        public HorzAlignment GlyphAlignment { get; set; }
+        public string OnText { get; set; } = "On";
+        public string OffText { get; set; } = "Off";
+    }
+}

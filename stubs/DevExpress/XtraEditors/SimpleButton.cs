@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.SimpleButton.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.Utils;
+using DevExpress.XtraEditors.Controls;
+
+namespace DevExpress.XtraEditors
+{
+    public class SimpleButton : Button
+    {
+        public SimpleButton() { ImageOptions = new SimpleButtonImageOptions(); Appearance = new AppearanceObject(); }
+        public BorderStyles ButtonStyle { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public SimpleButtonImageOptions ImageOptions { get; private set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public AppearanceObject Appearance { get; private set; }
+    }
+}

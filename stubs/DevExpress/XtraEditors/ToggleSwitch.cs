@@ -1,0 +1,24 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.ToggleSwitch.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class ToggleSwitch : CheckBox
+    {
+        public ToggleSwitch() { Properties = new RepositoryItemToggleSwitch(); }
+        public event EventHandler Toggled;
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RepositoryItemToggleSwitch Properties { get; private set; }
+        public bool IsOn { get { return Checked; } set { Checked = value; } }
+        protected override void OnCheckedChanged(EventArgs e)
+        {
+            base.OnCheckedChanged(e);
+            Text = Checked ? Properties.OnText : Properties.OffText;
+            Toggled?.Invoke(this, EventArgs.Empty);
+        }
+    }
+}

@@ -1,0 +1,39 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.TrackBarControl.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    /// <summary>A TrackBar whose EditValue follows its Value; Properties keep the range.</summary>
+    public class TrackBarControl : TrackBar
+    {
+        object editValue;
+        public TrackBarControl() { Properties = new RepositoryItemTrackBar(this); editValue = Value; }
+        public event EventHandler EditValueChanged;
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RepositoryItemTrackBar Properties { get; private set; }
+        public object EditValue
+        {
+            get { return editValue; }
+            set
+            {
+                if (Equals(editValue, value)) return;
+                editValue = value;
+                if (value != null && !(value is DBNull))
+                {
+                    int v = Convert.ToInt32(value);
+                    Value = Math.Max(Minimum, Math.Min(Maximum, v));
+                }
+                EditValueChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+        protected override void OnValueChanged(EventArgs e)
+        {
+            base.OnValueChanged(e);
+            if (editValue == null || Convert.ToDouble(editValue) != Value) EditValue = Value;
+        }
+    }
+}

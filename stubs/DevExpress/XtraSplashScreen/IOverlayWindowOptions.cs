@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSplashScreen.IOverlayWindowOptions.
+using System;
+
+namespace DevExpress.XtraSplashScreen
+{
+    public interface IOverlayWindowOptions { }
+}

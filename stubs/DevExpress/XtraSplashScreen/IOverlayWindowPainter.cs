@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSplashScreen.IOverlayWindowPainter.
+using System;
+
+namespace DevExpress.XtraSplashScreen
+{
+    public interface IOverlayWindowPainter { }
+}
