@@ -83,6 +83,7 @@ namespace GMap.NET.WindowsForms
             {
                 position = value;
                 Invalidate();
+                if (!IsHandleCreated) return; // as GMap.NET: no events before the map has started
                 if (OnPositionChanged != null) OnPositionChanged(position);
                 if (OnMapViewAreaChanged != null) OnMapViewAreaChanged();
             }
@@ -100,6 +101,7 @@ namespace GMap.NET.WindowsForms
                 if (z == zoom) return;
                 zoom = z;
                 Invalidate();
+                if (!IsHandleCreated) return; // as GMap.NET: no events before the map has started
                 if (OnMapZoomChanged != null) OnMapZoomChanged();
                 if (OnMapViewAreaChanged != null) OnMapViewAreaChanged();
             }
