@@ -16,5 +16,6 @@ namespace DevExpress.Utils.Menu
         public event EventHandler Click;
 
         public void OnClick() { Click?.Invoke(this, EventArgs.Empty); }
+        public void GenerateClickEvent() { OnClick(); }
     }
 }
