@@ -27,7 +27,7 @@ Public Class C_LocRep
     End Function
     'LoadColString(0,,)
     Protected Friend Shared Function LoadColString(ByVal pTypString As Integer, ByVal pIdStrings As String, Optional ByVal pLanguage As String = "") As Collection
-        Dim arr() As String = pIdStrings.Split(",", StringSplitOptions.None)
+        Dim arr() As String = pIdStrings.Split({","}, StringSplitOptions.None)
         Dim arrunChecked As Integer() = New Integer(0) {}
         Dim Tab As DataTable
         Dim i As Integer, ia As Integer, a As Integer, t As String

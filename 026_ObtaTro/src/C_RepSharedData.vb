@@ -42,9 +42,9 @@ Public Class C_RepSharedData
     Public Shared Sub InitReportSettings()
 
         'Register
-        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WpRoundFunction)  'Wird in Reports verwendet 
-        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WpRtfZustextFunction) 'Extrahieren der RTF Memochen
-        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WpRtfVarbinaryFunction) 'Für Extrahieren der RTF Memochen
+        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WfpRoundFunction)  'Wird in Reports verwendet 
+        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WfpRtfZustextFunction) 'Extrahieren der RTF Memochen
+        DevExpress.Data.Filtering.CriteriaOperator.RegisterCustomFunction(New WfpRtfVarbinaryFunction) 'Für Extrahieren der RTF Memochen
 
         DevExpress.XtraReports.Security.ScriptPermissionManager.GlobalInstance = New ScriptPermissionManager(ExecutionMode.Unrestricted)
 

@@ -4,6 +4,7 @@ Imports DevExpress.DataAccess.Sql
 Partial Public Class R_BririvoTA
     Inherits DevExpress.XtraReports.UI.XtraReport
 
+    Friend WithEvents sdsReport As DevExpress.DataAccess.Sql.SqlDataSource
     Friend WithEvents pID_KOPF As DevExpress.XtraReports.Parameters.Parameter
     Friend WithEvents pID_ADR_Mandatnt As DevExpress.XtraReports.Parameters.Parameter
     Friend WithEvents XrLabel105 As DevExpress.XtraReports.UI.XRLabel

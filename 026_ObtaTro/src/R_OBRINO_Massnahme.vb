@@ -35,7 +35,7 @@ Public Class R_OBRINO_Massnahme
         TryCast(Me.DataSource, SqlDataSource).ConnectionParameters = Param
     End Sub
     Private Sub sdsReport_ConfigureDataConnection(ByVal sender As Object, ByVal e As DevExpress.DataAccess.Sql.ConfigureDataConnectionEventArgs) Handles sdsReport.ConfigureDataConnection
-        Dim param As ConnectionParametersBase = e.ConnectionParameters
+        Dim param As DataConnectionParametersBase = e.ConnectionParameters
         ' Only custom connection strings are replaced.
         If TypeOf param Is CustomStringConnectionParameters Then
             CType(param, CustomStringConnectionParameters).ConnectionString = C_RepSharedData.GetReportConnectionString()

@@ -150,8 +150,8 @@ Partial Public Class R_RechSo
         Dim sqlId As String = CLng(Val(Rech_IDs)).ToString
 
         pID_KOPF.Value = Rech_IDs
-        pID_ACL.Value = ID_ACL
-        pID_USERS.Value = ID_USER
+        pID_ACL.Value = C_RepSharedData.ID_ACL
+        pID_USERS.Value = C_RepSharedData.ID_USER
 
         Dim dtadres As DataTable = C_Data.Table("SELECT  ACL4.ID_ADR , ACL3.ID_ADR , ACL2.ID_ADR, ACL1.ID_ADR,  ACL0.ID_ADR   " +
                                                "FROM ACL " +

@@ -147,10 +147,10 @@ Partial Public Class R_RechSo
         Dim reportUnitScaleFactor As Int32
 
         If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter Then
-            myGraph.PageUnit = Drawing.GraphicsUnit.Inch
+            myGraph.PageUnit = System.Drawing.GraphicsUnit.Inch
             reportUnitScaleFactor = 100
         Else
-            myGraph.PageUnit = Drawing.GraphicsUnit.Millimeter
+            myGraph.PageUnit = System.Drawing.GraphicsUnit.Millimeter
             reportUnitScaleFactor = 10
         End If
 
@@ -375,10 +375,10 @@ Partial Public Class R_RechSo
         Dim myGraph As System.Drawing.Graphics = System.Drawing.Graphics.FromHwnd(IntPtr.Zero)
 
         If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter Then
-            myGraph.PageUnit = Drawing.GraphicsUnit.Inch
+            myGraph.PageUnit = System.Drawing.GraphicsUnit.Inch
             reportUnitScaleFactor = 100
         Else
-            myGraph.PageUnit = Drawing.GraphicsUnit.Millimeter
+            myGraph.PageUnit = System.Drawing.GraphicsUnit.Millimeter
             reportUnitScaleFactor = 10
         End If
 

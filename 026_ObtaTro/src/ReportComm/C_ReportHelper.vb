@@ -134,7 +134,7 @@ Friend Class C_ReportHelper
                             " WHERE   id = OBJECT_ID(N'" & strScript.Replace("'", "''") & "') " &
                             " AND OBJECTPROPERTY(id, N'IsProcedure') = 0 ").Rows(0)(0)) > 0 Then
                             'execute function
-                            Dim arrFunctionargument() As String = strTextbaustein.Split(",", StringSplitOptions.None)
+                            Dim arrFunctionargument() As String = strTextbaustein.Split({","}, StringSplitOptions.None)
                             strFunctionargument = ""
                             ' Quoted arguments are passed as string literals with their quotes
                             ' doubled. Every other argument is replaced by ID, so with ID 42 the

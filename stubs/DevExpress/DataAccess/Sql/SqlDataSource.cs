@@ -1,0 +1,44 @@
+// Stand-in for the DevExpress library: DevExpress.DataAccess.Sql.SqlDataSource.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+namespace DevExpress.DataAccess.Sql
+{
+    /// <summary>Holds its connection, queries and relations; Fill raises ConfigureDataConnection. The rows a report
+    /// reads come from Result, a DataSet that the program or a test may fill (tables named after the queries).</summary>
+    public class SqlDataSource : Component, IListSource
+    {
+        public SqlDataSource() { }
+        public SqlDataSource(IContainer container) { if (container != null) container.Add(this); }
+        public SqlDataSource(string connectionName) { ConnectionName = connectionName; }
+        public SqlDataSource(DevExpress.DataAccess.ConnectionParameters.DataConnectionParametersBase connectionParameters) { ConnectionParameters = connectionParameters; }
+        public string Name { get; set; }
+        public string ConnectionName { get; set; }
+        public DevExpress.DataAccess.ConnectionParameters.DataConnectionParametersBase ConnectionParameters { get; set; }
+        public QueryList Queries { get; } = new QueryList();
+        public MasterDetailList Relations { get; } = new MasterDetailList();
+        public string ResultSchemaSerializable { get; set; }
+        public System.Data.DataSet Result { get; } = new System.Data.DataSet();
+        public event EventHandler<ConfigureDataConnectionEventArgs> ConfigureDataConnection;
+        public void Fill()
+        {
+            var e = new ConfigureDataConnectionEventArgs(ConnectionName, ConnectionParameters);
+            ConfigureDataConnection?.Invoke(this, e);
+            ConnectionParameters = e.ConnectionParameters;
+        }
+        bool IListSource.ContainsListCollection { get { return true; } }
+        System.Collections.IList IListSource.GetList() { return ((IListSource)Result).GetList(); }
+        public class QueryList : List<SqlQuery> { public void AddRange(SqlQuery[] items) { base.AddRange(items); } }
+        public class MasterDetailList : List<MasterDetailInfo>
+        {
+            public void AddRange(MasterDetailInfo[] items) { base.AddRange(items); }
+            public void Add(string masterQueryName, string detailQueryName, string parentKeyColumn, string nestedKeyColumn)
+            {
+                var info = new MasterDetailInfo(masterQueryName, detailQueryName);
+                info.KeyColumns.Add(new RelationColumnInfo(parentKeyColumn, nestedKeyColumn));
+                Add(info);
+            }
+        }
+    }
+}

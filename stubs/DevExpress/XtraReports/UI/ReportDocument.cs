@@ -1,0 +1,327 @@
+// Stand-in for the DevExpress library: DevExpress.XtraReports.UI.ReportDocument.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+using System.Linq;
+namespace DevExpress.XtraReports.UI
+{
+    /// <summary>Creates a report's document: walks its bands over the rows of the data source, fills the controls
+    /// from their bindings and collects the printed text.</summary>
+    internal class ReportDocument
+    {
+        private static readonly System.Text.RegularExpressions.Regex FieldRx = new System.Text.RegularExpressions.Regex(@"^\[([^\[\]]+)\]$");
+        private static readonly System.Text.RegularExpressions.Regex SummaryRx = new System.Text.RegularExpressions.Regex(@"^sum(Sum|Count|Avg|Min|Max)\(\[([^\[\]]+)\]\)$", System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+        private readonly XtraReport report;
+        private readonly List<string> lines = new List<string>();
+
+        public ReportDocument(XtraReport report) { this.report = report; }
+
+        public List<string> Create()
+        {
+            var e = new CancelEventArgs();
+            report.OnBeforePrint(e);
+            if (e.Cancel) return lines;
+            var sql = report.DataSource as DevExpress.DataAccess.Sql.SqlDataSource;
+            if (sql != null) sql.Fill();
+            PrintReport(report, Rows(report.DataSource, report.DataMember, null));
+            report.OnAfterPrint(EventArgs.Empty);
+            return lines;
+        }
+
+        private void PrintReport(XtraReportBase r, List<object> rows)
+        {
+            var first = rows.Count > 0 ? rows[0] : null;
+            foreach (var b in Bands<TopMarginBand>(r)) PrintBand(r, b, first, rows);
+            foreach (var b in Bands<ReportHeaderBand>(r)) PrintBand(r, b, first, rows);
+            foreach (var b in Bands<PageHeaderBand>(r)) PrintBand(r, b, first, rows);
+            var headers = Bands<GroupHeaderBand>(r); headers.Sort((x, y) => y.Level.CompareTo(x.Level));
+            PrintGroups(r, headers, 0, rows);
+            foreach (var b in Bands<ReportFooterBand>(r)) PrintBand(r, b, rows.Count > 0 ? rows[rows.Count - 1] : null, rows);
+            foreach (var b in Bands<PageFooterBand>(r)) PrintBand(r, b, first, rows);
+            foreach (var b in Bands<BottomMarginBand>(r)) PrintBand(r, b, first, rows);
+        }
+
+        private void PrintGroups(XtraReportBase r, List<GroupHeaderBand> headers, int index, List<object> rows)
+        {
+            if (index == headers.Count)
+            {
+                foreach (var row in rows)
+                {
+                    foreach (var d in Bands<DetailBand>(r)) PrintBand(r, d, row, rows);
+                    foreach (var sub in Bands<DetailReportBand>(r))
+                        PrintReport(sub, Rows(sub.DataSource ?? r.DataSource, sub.DataMember, row));
+                }
+                return;
+            }
+            var header = headers[index];
+            var groups = new List<List<object>>();
+            string last = null;
+            foreach (var row in rows)
+            {
+                var key = "";
+                foreach (var g in header.GroupFields) key += Convert.ToString(FieldValue(row, g.FieldName)) + "\u0001";
+                if (groups.Count == 0 || key != last) groups.Add(new List<object>());
+                groups[groups.Count - 1].Add(row);
+                last = key;
+            }
+            foreach (var g in groups)
+            {
+                PrintBand(r, header, g[0], g);
+                PrintGroups(r, headers, index + 1, g);
+                foreach (var f in Bands<GroupFooterBand>(r)) if (f.Level == header.Level) PrintBand(r, f, g[g.Count - 1], g);
+            }
+        }
+
+        private static List<T> Bands<T>(XtraReportBase r) where T : Band
+        {
+            var list = new List<T>();
+            foreach (var b in r.Bands) if (b is T) list.Add((T)b);
+            return list;
+        }
+
+        private void PrintBand(XtraReportBase r, Band band, object row, List<object> scope)
+        {
+            r.CurrentRow = row;
+            if (!band.Visible) return;
+            var e = new CancelEventArgs();
+            band.OnBeforePrint(e);
+            if (e.Cancel) return;
+            PrintControls(band, row, scope);
+            band.OnAfterPrint(EventArgs.Empty);
+        }
+
+        private void PrintControls(XRControl parent, object row, List<object> scope)
+        {
+            var controls = new List<XRControl>(parent.Controls);
+            if (!(parent is XRTableRow) && !(parent is XRTable))
+                controls.Sort((a, b) => a.TopF != b.TopF ? a.TopF.CompareTo(b.TopF) : a.LeftF.CompareTo(b.LeftF));
+            foreach (var c in controls)
+            {
+                Fill(c, row, scope);
+                if (!c.Visible) continue;
+                var e = new CancelEventArgs();
+                c.OnBeforePrint(e);
+                if (e.Cancel || !c.Visible) continue;
+                if (c is XRTableRow)
+                {
+                    var cells = new List<string>();
+                    foreach (var cell in ((XRTableRow)c).Cells)
+                    {
+                        Fill(cell, row, scope);
+                        var ce = new CancelEventArgs();
+                        cell.OnBeforePrint(ce);
+                        cells.Add(ce.Cancel || !cell.Visible ? "" : cell.Text ?? "");
+                    }
+                    if (cells.Exists(s => s.Length > 0)) lines.Add(string.Join("\t", cells));
+                }
+                else if (c.Controls.Count > 0) PrintControls(c, row, scope);
+                else if (!string.IsNullOrEmpty(c.Text) && !(c is XRBarCode)) lines.Add(c.Text);
+                c.OnAfterPrint(EventArgs.Empty);
+            }
+        }
+
+        private void Fill(XRControl c, object row, List<object> scope)
+        {
+            var page = c as XRPageInfo;
+            if (page != null)
+            {
+                object v = page.PageInfo == DevExpress.XtraPrinting.PageInfo.DateTime ? (object)DateTime.Now
+                    : page.PageInfo == DevExpress.XtraPrinting.PageInfo.NumberOfTotal ? "1 / 1" : (object)page.StartPageNumber;
+                page.Text = Format(page.TextFormatString, v);
+            }
+            foreach (var b in c.DataBindings)
+            {
+                var v = FieldValue(row, b.DataMember);
+                Set(c, b.PropertyName, v, string.IsNullOrEmpty(b.FormatString) ? c.TextFormatString : b.FormatString);
+            }
+            foreach (var b in c.ExpressionBindings)
+            {
+                object v;
+                if (Evaluate(c, b.Expression ?? "", row, scope, out v)) Set(c, b.PropertyName, v, c.TextFormatString);
+            }
+        }
+
+        private static void Set(XRControl c, string property, object v, string format)
+        {
+            switch (property)
+            {
+                case "Text":
+                    var rich = c as XRRichText;
+                    var s = v == null || v is DBNull ? (c.NullValueText ?? "") : Format(format, v);
+                    if (rich != null && s.StartsWith(@"{\rtf")) rich.Rtf = s; else c.Text = s;
+                    break;
+                case "Rtf":
+                    if (c is XRRichText) ((XRRichText)c).Rtf = v is byte[] ? System.Text.Encoding.Default.GetString((byte[])v) : Convert.ToString(v);
+                    break;
+                case "Html":
+                    if (c is XRRichText) c.Text = Convert.ToString(v);
+                    break;
+                case "Visible":
+                    if (v is bool) c.Visible = (bool)v;
+                    break;
+                case "Checked":
+                case "CheckBoxState":
+                    if (c is XRCheckBox && !(v is DBNull) && v != null) ((XRCheckBox)c).Checked = Convert.ToBoolean(v);
+                    break;
+            }
+        }
+
+        private static string Format(string format, object v)
+        {
+            if (string.IsNullOrEmpty(format)) return Convert.ToString(v);
+            try { return string.Format(format.Contains("{0") ? format : "{0:" + format + "}", v); }
+            catch (FormatException) { return Convert.ToString(v); }
+        }
+
+        /// <summary>Evaluates "[Field]", "?parameter", "[Parameters.name]", 'text' and numbers, joined by '+'
+        /// (texts are joined, numbers added), and summaries "sumSum([Field])" (also Count, Avg, Min, Max) over the
+        /// rows in scope. Other expressions are left to the designer's text.</summary>
+        private bool Evaluate(XRControl c, string expression, object row, List<object> scope, out object value)
+        {
+            value = null;
+            var m = SummaryRx.Match(expression.Trim());
+            if (m.Success)
+            {
+                var values = new List<decimal>();
+                foreach (var r in scope)
+                {
+                    var v = FieldValue(r, m.Groups[2].Value);
+                    decimal d;
+                    if (v != null && !(v is DBNull) && decimal.TryParse(Convert.ToString(v), out d)) values.Add(d);
+                }
+                switch (m.Groups[1].Value.ToLowerInvariant())
+                {
+                    case "count": value = scope.Count; break;
+                    case "sum": value = values.Sum(); break;
+                    case "avg": value = values.Count == 0 ? 0m : values.Average(); break;
+                    case "min": value = values.Count == 0 ? (object)null : values.Min(); break;
+                    case "max": value = values.Count == 0 ? (object)null : values.Max(); break;
+                }
+                var label = c as XRLabel;
+                if (label != null) label.Summary.Result = value;
+                return true;
+            }
+            var parts = SplitPlus(expression);
+            if (parts == null) return false;
+            object result = null;
+            foreach (var p in parts)
+            {
+                object v;
+                if (!Term(p.Trim(), row, out v)) return false;
+                if (result == null) { result = v; continue; }
+                if (v == null || v is DBNull) continue;
+                if (result is DBNull) { result = v; continue; }
+                if (IsNumber(result) && IsNumber(v)) result = Convert.ToDecimal(result) + Convert.ToDecimal(v);
+                else result = Convert.ToString(result) + Convert.ToString(v);
+            }
+            value = result;
+            return true;
+        }
+
+        private static bool IsNumber(object v) { return v is int || v is long || v is short || v is decimal || v is double || v is float || v is byte; }
+
+        private static List<string> SplitPlus(string expression)
+        {
+            var parts = new List<string>();
+            var current = new System.Text.StringBuilder();
+            bool quoted = false; int depth = 0;
+            foreach (var ch in expression)
+            {
+                if (ch == '\'') quoted = !quoted;
+                if (!quoted && ch == '[') depth++;
+                if (!quoted && ch == ']') depth--;
+                if (!quoted && depth == 0 && ch == '+') { parts.Add(current.ToString()); current.Clear(); continue; }
+                current.Append(ch);
+            }
+            parts.Add(current.ToString());
+            return quoted || depth != 0 ? null : parts;
+        }
+
+        private bool Term(string term, object row, out object value)
+        {
+            value = null;
+            decimal number;
+            if (term.Length >= 2 && term[0] == '\'' && term[term.Length - 1] == '\'' && term.IndexOf('\'', 1) == term.Length - 1) { value = term.Substring(1, term.Length - 2); return true; }
+            if (term.StartsWith("?")) { value = ParameterValue(term.Substring(1)); return true; }
+            var m = FieldRx.Match(term);
+            if (m.Success)
+            {
+                var name = m.Groups[1].Value;
+                if (name.StartsWith("Parameters.", StringComparison.OrdinalIgnoreCase)) { value = ParameterValue(name.Substring(11)); return true; }
+                foreach (var f in report.CalculatedFields)
+                    if (f.Name == name && f.Expression != null) { object v; if (Evaluate(report, f.Expression, row, new List<object>(), out v)) { value = v; return true; } return false; }
+                value = FieldValue(row, name);
+                return true;
+            }
+            if (decimal.TryParse(term, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, out number)) { value = number; return true; }
+            return false;
+        }
+
+        private object ParameterValue(string name)
+        {
+            var p = report.Parameters[name];
+            return p == null ? null : p.Value;
+        }
+
+        /// <summary>The value of a field of a row (a DataRowView, DataRow or object), also "Relation.Field" paths.</summary>
+        internal static object FieldValue(object row, string name)
+        {
+            if (row == null || string.IsNullOrEmpty(name)) return null;
+            var view = row as System.Data.DataRowView;
+            var dataRow = view != null ? view.Row : row as System.Data.DataRow;
+            if (dataRow != null)
+            {
+                if (dataRow.Table.Columns.Contains(name)) return dataRow[name];
+                var dot = name.IndexOf('.');
+                if (dot < 0) return null;
+                var head = name.Substring(0, dot);
+                var rel = dataRow.Table.ChildRelations[head];
+                if (rel != null) { var children = dataRow.GetChildRows(rel); return children.Length == 0 ? null : FieldValue(children[0], name.Substring(dot + 1)); }
+                rel = dataRow.Table.ParentRelations[head];
+                if (rel != null) return FieldValue(dataRow.GetParentRow(rel), name.Substring(dot + 1));
+                return FieldValue(dataRow, name.Substring(dot + 1));
+            }
+            var prop = TypeDescriptor.GetProperties(row).Find(name, true);
+            return prop == null ? null : prop.GetValue(row);
+        }
+
+        /// <summary>The rows of a data source and member; a member naming a relation of the parent row gives its child rows.</summary>
+        internal static List<object> Rows(object dataSource, string dataMember, object parentRow)
+        {
+            var rows = new List<object>();
+            var sql = dataSource as DevExpress.DataAccess.Sql.SqlDataSource;
+            if (sql != null) dataSource = sql.Result;
+            var member = dataMember ?? "";
+            var parentView = parentRow as System.Data.DataRowView;
+            var parent = parentView != null ? parentView.Row : parentRow as System.Data.DataRow;
+            if (parent != null && member.Length > 0)
+            {
+                var relName = member.Substring(member.LastIndexOf('.') + 1);
+                var rel = parent.Table.ChildRelations[relName];
+                if (rel != null) { foreach (var child in parent.GetChildRows(rel)) rows.Add(child); return rows; }
+            }
+            var ds = dataSource as System.Data.DataSet;
+            if (ds != null)
+            {
+                if (ds.Tables.Count == 0) return rows;
+                var table = member.Length == 0 ? ds.Tables[0] : ds.Tables[member.Split('.')[0]];
+                if (table == null) return rows;
+                dataSource = table;
+                if (member.Contains(".") && parent == null)
+                {
+                    var rel = table.ChildRelations[member.Substring(member.IndexOf('.') + 1)];
+                    if (rel != null) { foreach (System.Data.DataRow p in table.Rows) foreach (var child in p.GetChildRows(rel)) rows.Add(child); return rows; }
+                }
+            }
+            var dt = dataSource as System.Data.DataTable;
+            if (dt != null) dataSource = dt.DefaultView;
+            var listSource = dataSource as IListSource;
+            if (listSource != null) dataSource = listSource.GetList();
+            var list = dataSource as System.Collections.IEnumerable;
+            if (list != null && !(dataSource is string)) foreach (var item in list) rows.Add(item);
+            else if (dataSource != null) rows.Add(dataSource);
+            return rows;
+        }
+    }
+}

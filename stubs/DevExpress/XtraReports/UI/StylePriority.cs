@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.XtraReports.UI.StylePriority.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+namespace DevExpress.XtraReports.UI
+{
+    public class StylePriority
+    {
+        public bool UseTextAlignment { get; set; } = true;
+        public bool UseFont { get; set; } = true;
+        public bool UseBorders { get; set; } = true;
+        public bool UseBorderColor { get; set; } = true;
+        public bool UseBorderWidth { get; set; } = true;
+        public bool UseBorderDashStyle { get; set; } = true;
+        public bool UseBackColor { get; set; } = true;
+        public bool UseForeColor { get; set; } = true;
+        public bool UsePadding { get; set; } = true;
+    }
+}

@@ -1,0 +1,35 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.API.Native.Document.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+namespace DevExpress.XtraRichEdit.API.Native
+{
+    /// <summary>The document of a RichEditDocumentServer, kept in a framework RichTextBox.</summary>
+    public class Document
+    {
+        internal readonly System.Windows.Forms.RichTextBox Box = new System.Windows.Forms.RichTextBox();
+        public DocumentRange Range { get { return new DocumentRange(0, Box.TextLength); } }
+        public void LoadDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
+        {
+            var text = new System.IO.StreamReader(stream, System.Text.Encoding.Default).ReadToEnd();
+            if (format == DevExpress.XtraRichEdit.DocumentFormat.Rtf) Box.Rtf = text; else Box.Text = text;
+        }
+        public DocumentRange[] FindAll(string text, SearchOptions options)
+        {
+            var found = new List<DocumentRange>();
+            if (string.IsNullOrEmpty(text)) return found.ToArray();
+            var cmp = (options & SearchOptions.CaseSensitive) != 0 ? StringComparison.Ordinal : StringComparison.OrdinalIgnoreCase;
+            for (int i = Box.Text.IndexOf(text, cmp); i >= 0; i = Box.Text.IndexOf(text, i + text.Length, cmp)) found.Add(new DocumentRange(i, text.Length));
+            return found.ToArray();
+        }
+        public int ReplaceAll(string text, string replaceWith, SearchOptions options)
+        {
+            var ranges = FindAll(text, options);
+            for (int i = ranges.Length - 1; i >= 0; i--) { Box.Select(ranges[i].Start, ranges[i].Length); Box.SelectedText = replaceWith; }
+            return ranges.Length;
+        }
+        public string GetRtfText(DocumentRange range) { return Box.Rtf; }
+        public string GetText(DocumentRange range) { return Box.Text.Substring(range.Start, range.Length); }
+    }
+}
