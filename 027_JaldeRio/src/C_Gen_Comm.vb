@@ -1,6 +1,7 @@
 Imports System.Data.Common
 Imports Microsoft.Data.SqlClient
 Imports JaldeRio.DBAccess
+Imports JaldeRio.C_ObneZoGenDLL
 
 
 ''' <summary>

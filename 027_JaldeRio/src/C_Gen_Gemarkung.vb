@@ -22,7 +22,7 @@ Public Class C_Gen_Gemarkung
 
     ' Factory: liest Logik + Texte aus DB
     Public Shared Function CreateGenerator() As C_Gen_Gemarkung
-        Dim lBuilder = New Core.Generic.ModuleBuilder("T_GEMARKUNG", "T_GEMARKUNG")
+        Dim lBuilder = New ModuleBuilder("T_GEMARKUNG", "T_GEMARKUNG")
         Dim lColText As StringsColumn = StringsColumn.Group("5260")
         'DB spalten 
         lBuilder.AddColumn(1, "T_GEMARKUNG.ID").WithCaption("ID").WithFormat("0x").WithCaptionGroup(lColText).Build()

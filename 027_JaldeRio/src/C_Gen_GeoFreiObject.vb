@@ -26,7 +26,7 @@ Public Class C_Gen_GeoFreiObject
     ' Factory: liest Logik + Texte aus DB
     Public Shared Function CreateGenerator(nodeTag As String) As C_Gen_GeoFreiObject
         ' The base table is left empty here; GetMainFromWhere sets it from the node tag.
-        Dim lBuilder = New Core.Generic.ModuleBuilder("FREIOBJEKTE", "")
+        Dim lBuilder = New ModuleBuilder("FREIOBJEKTE", "")
 
 
     ' Fix Spalten

@@ -22,7 +22,7 @@ Public Class C_Gen_GeoFreiObjectTyp
     Public Shared Function CreateGenerator() As C_Gen_GeoFreiObjectTyp
 
         'Hier auswahl
-        Dim lBuilder = New Core.Generic.ModuleBuilder("OBJEKTTYPEN", "GEO_TYP_OBJECT_TABLE")
+        Dim lBuilder = New ModuleBuilder("OBJEKTTYPEN", "GEO_TYP_OBJECT_TABLE")
 
         Dim lColText As StringsColumn = StringsColumn.Group("5260")
 

@@ -29,7 +29,7 @@ Public Class C_PreviewConfig
 
 		'abweichende Konfiguration laden
 		Dim rows As DataTable = C_Data.Table(" SELECT E.ID   FROM EINST_HTML_PREVIEW E  inner join EINST_HTML_PREVIEW_SECTION ES on ES.ID_EINST_HTML_PREVIEW =E.ID " &
-$" WHERE UNZULASSIG =0 AND NODE_TAG = {pNodeTag.ToSQL}" &
+$" WHERE UNZULASSIG =0 AND NODE_TAG = {ToSQL(pNodeTag)}" &
 $" AND ( E.IST_GLOBAL =1 OR  E.ID_USERS = {C_ObneZoGenDLL.ID_USER} )" &
 " ORDER BY CASE WHEN E.IST_GLOBAL =1 THEN 2 ELSE 1 END ASC")
 
@@ -171,6 +171,7 @@ $" WHERE E.ID_EINST_HTML_PREVIEW = {rows.Rows(0)("ID").ToString} ORDER BY E.LDNR
 
 		Dim BaseTable = gm.BaseTable
 		Dim mainCond = $"{gm.BaseTable}.ID = {pIdItem}"
+		If Not String.IsNullOrEmpty(pSectionConfig.AddWhere) Then mainCond &= " AND " & pSectionConfig.AddWhere
 
 		Dim sqlgen As New SqlGenerator(
 		 gm,

@@ -444,7 +444,7 @@ Public Class C_SqlDataSource
             checked = Not D_EntityKat.Rows(i).Item("UNZULASSIG")
 
             If (checked) Then
-                checked = tmpSelectedWarActive.Split(",", StringSplitOptions.None).Contains(D_EntityKat.Rows(i).Item("ID").ToString)
+                checked = tmpSelectedWarActive.Split({","}, StringSplitOptions.None).Contains(D_EntityKat.Rows(i).Item("ID").ToString)
             End If
 
             If ok_Kat Then

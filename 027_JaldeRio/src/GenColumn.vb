@@ -1,4 +1,8 @@
 ''' <summary>
+''' Builds the SQL text of a column from its expression, given whether the query groups and whether the text goes into GROUP BY.
+''' </summary>
+Public Delegate Function ColumnExpressionResolver(sqlExpression As String, useGrouping As Boolean, inGroupBy As Boolean) As String
+''' <summary>
 ''' Represents a column definition in a GenModule.
 ''' </summary>
 Public Class GenColumn

@@ -158,7 +158,7 @@ Public MustInherit Class GenModule
     ''' Rekurzívne načíta recurzívne záviosti kvôli definícii JOINov pre zadaný stĺpec.
     ''' Vráti SQL with začiatkom base table
     ''' </summary>
-    Public Function GetFromSQL(columnId As Integer, pStrFrom As String) As String
+    Public Function GetFromSQL(columnId As Integer, Optional pStrFrom As String = "") As String
         ' An empty start falls back to the base table, so the top-level call can pass "" and
         ' recursive calls keep extending the same string.
         If String.IsNullOrEmpty(pStrFrom) Then
