@@ -339,6 +339,39 @@ Public Class C_ConnStr
     End Function
 
 
+    Public Shared Function ConnStr_DB() As String
+        Dim strReturnValue As String = ""
+        Dim arr() As String
+        If Application.ProductName = "WinforstPro NG" Then
+            arr = Split(C_Data.GetSqlConnectionString, ";")
+        Else
+            arr = Split(ConnStr, ";")
+        End If
+        ' The match ignores case and the last matching segment wins. Example: "Initial
+        ' Catalog=Forst" gives "Forst", with any surrounding spaces kept.
+        For i As Integer = 0 To UBound(arr)
+            If InStr(arr(i).ToUpper, "Initial Catalog".ToUpper) Then
+                strReturnValue = arr(i)
+                strReturnValue = Replace(strReturnValue, "Initial Catalog", "")
+                strReturnValue = Replace(strReturnValue, "=", "")
+            End If
+        Next
+        Return strReturnValue
+    End Function
+    Public Shared Function ConnStr_Server() As String
+        Dim strReturnValue As String = ""
+        Dim arr() = Split(C_Data.GetSqlConnectionString, ";")
+        ' The last segment containing Data Source is used, and every "=" is removed from it.
+        For i As Integer = 0 To UBound(arr)
+            If InStr(arr(i).ToUpper, "Data Source".ToUpper) Then
+                strReturnValue = arr(i)
+                strReturnValue = Replace(strReturnValue, "Data Source", "")
+                strReturnValue = Replace(strReturnValue, "=", "")
+            End If
+        Next
+        Return strReturnValue
+    End Function
+
     Public Shared Function GetDBName() As String
         If Application.ProductName = "WinforstPro NG" Then
             Return GetDBName(C_Data.GetSqlConnectionString)

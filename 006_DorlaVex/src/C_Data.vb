@@ -15,6 +15,7 @@ Public Class C_Data
                                                                     "ObneZoJALVEVIA_Lieferschein",
                                                                     "ObneZo_Jaltatra",
                                                                     "WfpBelvatro",
+                                                                    "WfpMaplex",
                                                                     "ObneZoHBF"}
 
     Public Shared Property SQLCommandTimeOut As Integer

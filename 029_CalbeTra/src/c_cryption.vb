@@ -113,7 +113,7 @@ Public Class c_cryption
 
     Public Shared Function EncodeMD5(ByVal originalPassword As String) As String
 
-        Return BitConverter.ToString(System.Security.Cryptography.MD5.HashData(System.Text.Encoding.Default.GetBytes(originalPassword)))
+        Return BitConverter.ToString(System.Security.Cryptography.MD5.Create().ComputeHash(System.Text.Encoding.Default.GetBytes(originalPassword)))
 
     End Function
     'Purpose:  Encode strings using MD5

@@ -1,0 +1,2 @@
+-- wfp_OPTIONEN_SEL @PROPERTY: the option row of that property.
+SELECT * FROM OPTIONEN WHERE PROPERTY = @PROPERTY

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: AssemblyInfo (assembly names that attributes of the first commit's files name).
+
+
+public static class AssemblyInfo
+{
+    public const string SRAssemblyDesign = "DevExpress.Design";
+}

@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.DXCategoryAttribute.
+using System;
+using System.ComponentModel;
+
+namespace DevExpress.Utils
+{
+    [AttributeUsage(AttributeTargets.All)]
+    public class DXCategoryAttribute : CategoryAttribute
+    {
+        public DXCategoryAttribute(string category) : base(category) { }
+    }
+}

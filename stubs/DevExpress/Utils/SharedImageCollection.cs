@@ -1,0 +1,11 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.SharedImageCollection.
+using System.ComponentModel;
+
+namespace DevExpress.Utils
+{
+    public class SharedImageCollection : Component
+    {
+        public SharedImageCollection() { }
+        public SharedImageCollection(IContainer container) { container?.Add(this); }
+    }
+}

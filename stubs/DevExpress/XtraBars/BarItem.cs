@@ -1,0 +1,33 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.BarItem (shown as a tool strip button).
+using System.ComponentModel;
+using System.Windows.Forms;
+using DevExpress.Utils;
+
+namespace DevExpress.XtraBars
+{
+    public class BarItem : Component
+    {
+        private ToolStripItem _strip;
+        public string Caption { get => Strip.Text; set => Strip.Text = value; }
+        public int Id { get; set; }
+        public string Name { get; set; } = "";
+        public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public ImageOptions ImageOptions { get; } = new ImageOptions();
+        public event ItemClickEventHandler ItemClick;
+        /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
+        internal ToolStripItem Strip
+        {
+            get
+            {
+                if (_strip == null)
+                {
+                    _strip = new ToolStripButton();
+                    _strip.Click += (s, e) => PerformClick();
+                }
+                return _strip;
+            }
+        }
+        public void PerformClick() => ItemClick?.Invoke(this, new ItemClickEventArgs(this, null));
+    }
+}

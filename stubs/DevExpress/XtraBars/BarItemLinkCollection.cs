@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.BarItemLinkCollection (the items a group shows).
+using System.Collections.Generic;
+
+namespace DevExpress.XtraBars
+{
+    public class BarItemLinkCollection : List<BarItem>
+    {
+        public new BarItem Add(BarItem item) { base.Add(item); return item; }
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.MenuDrawMode.
+
+
+namespace DevExpress.XtraBars
+{
+    public enum MenuDrawMode { Default, SmallImagesText, LargeImagesText, LargeImagesTextDescription }
+}

@@ -1,0 +1,30 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonControl (a tool strip whose buttons raise the items' ItemClick).
+using System.ComponentModel;
+using System.Windows.Forms;
+using DevExpress.Utils;
+using DevExpress.Utils.Menu;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class RibbonControl : ToolStrip, ISupportInitialize, IDXMenuManager
+    {
+        private readonly RibbonBarItems _items;
+        public RibbonControl()
+        {
+            _items = new RibbonBarItems(this);
+            Dock = DockStyle.Top;
+        }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public ImageOptions ApplicationButtonImageOptions { get; } = new ImageOptions();
+        public BarAndDockingController Controller { get; set; }
+        public BarItem ExpandCollapseItem { get; } = new BarButtonItem();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public new RibbonBarItems Items => _items;
+        public int MaxItemId { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
+        internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+}

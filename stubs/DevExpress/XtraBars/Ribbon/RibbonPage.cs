@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonPage.
+using System.ComponentModel;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class RibbonPage : Component
+    {
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RibbonPageGroupCollection Groups { get; } = new RibbonPageGroupCollection();
+        public string Name { get; set; } = "";
+        public string Text { get; set; } = "";
+    }
+}

@@ -1,0 +1,16 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonPageGroup.
+using System.ComponentModel;
+using DevExpress.Utils;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class RibbonPageGroup : Component
+    {
+        public DefaultBoolean CaptionButtonVisible { get; set; } = DefaultBoolean.Default;
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public string Name { get; set; } = "";
+        public RibbonPageGroupState State { get; set; }
+        public string Text { get; set; } = "";
+    }
+}

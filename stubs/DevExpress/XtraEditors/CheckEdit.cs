@@ -1,0 +1,30 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.CheckEdit (a check box).
+using System;
+using System.ComponentModel;
+using System.Windows.Forms;
+using DevExpress.Utils.Menu;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class CheckEdit : CheckBox
+    {
+        private readonly RepositoryItemCheckEdit _properties = new RepositoryItemCheckEdit();
+        public CheckEdit() { _properties.OwnerEdit = this; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RepositoryItemCheckEdit Properties => _properties;
+        public IDXMenuManager MenuManager { get; set; }
+        /// <summary>The check state as a Boolean; Nothing or DBNull is unchecked.</summary>
+        [Bindable(true)]
+        public object EditValue { get => Checked; set => Checked = value != null && !(value is DBNull) && Convert.ToBoolean(value); }
+        public event EventHandler EditValueChanged;
+        protected override void OnCheckedChanged(EventArgs e)
+        {
+            if (Checked && _properties.RadioGroupIndex >= 0 && Parent != null)
+                foreach (Control c in Parent.Controls)
+                    if (c != this && c is CheckEdit other && other.Properties.RadioGroupIndex == _properties.RadioGroupIndex) other.Checked = false;
+            base.OnCheckedChanged(e);
+            EditValueChanged?.Invoke(this, e);
+        }
+    }
+}

@@ -1,0 +1,16 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl (a group box).
+using System.ComponentModel;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors
+{
+    public class GroupControl : GroupBox, ISupportInitialize
+    {
+        private bool _showCaption = true;
+        private string _caption = "";
+        public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
+        public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+}

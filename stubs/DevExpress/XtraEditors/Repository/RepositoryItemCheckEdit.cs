@@ -1,0 +1,17 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit.
+using System.ComponentModel;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemCheckEdit : RepositoryItem
+    {
+        private string _caption = "";
+        public bool AutoWidth { get; set; }
+        /// <summary>The check box's text.</summary>
+        public string Caption { get => _caption; set { _caption = value ?? ""; if (OwnerEdit != null) OwnerEdit.Text = _caption; } }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public CheckBoxOptions CheckBoxOptions { get; } = new CheckBoxOptions();
+        /// <summary>Check edits of one parent with the same index (0 or more) act as radio buttons.</summary>
+        public int RadioGroupIndex { get; set; } = -1;
+    }
+}

@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.XtraForm.
+using System.ComponentModel;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors
+{
+    public class XtraForm : Form
+    {
+        private FormIconOptions _iconOptions;
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public FormIconOptions IconOptions => _iconOptions ?? (_iconOptions = new FormIconOptions(this));
+    }
+}

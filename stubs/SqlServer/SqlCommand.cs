@@ -1,0 +1,145 @@
+// Stand-in for Microsoft.Data.SqlClient: SqlCommand. Text runs as translated T-SQL on SQLite;
+// CommandType.StoredProcedure runs the procedure's T-SQL script (db/procs/<name>.sql) with the
+// command's parameters, a parameter the script names but the call leaves out being NULL.
+using System;
+using System.Data;
+using System.Data.Common;
+using System.IO;
+using System.Text.RegularExpressions;
+using Mono.Data.Sqlite;
+
+namespace Microsoft.Data.SqlClient
+{
+    public sealed class SqlCommand : DbCommand, ICloneable
+    {
+        private readonly SqlParameterCollection _parameters = new SqlParameterCollection();
+
+        public SqlCommand() { }
+        public SqlCommand(string cmdText) { CommandText = cmdText; }
+        public SqlCommand(string cmdText, SqlConnection connection) { CommandText = cmdText; Connection = connection; }
+        public SqlCommand(string cmdText, SqlConnection connection, SqlTransaction transaction) : this(cmdText, connection) { Transaction = transaction; }
+
+        public override string CommandText { get; set; } = "";
+        public override int CommandTimeout { get; set; } = 30;
+        public override CommandType CommandType { get; set; } = CommandType.Text;
+        public override bool DesignTimeVisible { get; set; }
+        public override UpdateRowSource UpdatedRowSource { get; set; } = UpdateRowSource.Both;
+        public new SqlConnection Connection { get; set; }
+        public new SqlTransaction Transaction { get; set; }
+        public new SqlParameterCollection Parameters => _parameters;
+
+        protected override DbConnection DbConnection { get => Connection; set => Connection = (SqlConnection)value; }
+        protected override DbParameterCollection DbParameterCollection => _parameters;
+        protected override DbTransaction DbTransaction { get => Transaction; set => Transaction = (SqlTransaction)value; }
+
+        public override void Cancel() { }
+        public override void Prepare() { }
+        public new SqlParameter CreateParameter() => new SqlParameter();
+        protected override DbParameter CreateDbParameter() => CreateParameter();
+
+        /// <summary>The SQLite command for this command's T-SQL, its parameters bound.</summary>
+        private SqliteCommand Build()
+        {
+            if (Connection == null || Connection.State != ConnectionState.Open)
+                throw new InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.");
+            string sql = CommandType == CommandType.StoredProcedure ? ProcedureText(CommandText) : CommandText;
+            string translated = TSql.Translate(sql);
+            var cmd = Connection.Inner.CreateCommand();
+            cmd.CommandText = translated;
+            var tx = Connection.Transaction;
+            if (tx?.Inner != null) cmd.Transaction = tx.Inner;
+            foreach (string name in TSql.ParameterNames(translated))
+            {
+                int i = _parameters.IndexOf(name);
+                object value = i >= 0 ? _parameters[i].Value : null;
+                if (value == null) value = DBNull.Value;
+                if (value is bool b) value = b ? 1 : 0;
+                cmd.Parameters.Add(new SqliteParameter("@" + name, value));
+            }
+            return cmd;
+        }
+
+        private string ProcedureText(string name)
+        {
+            name = Regex.Replace(name.Trim(), @"^(\[?dbo\]?\.)", "", RegexOptions.IgnoreCase).Trim('[', ']');
+            string folder = SqlConnection.SchemaFolder;
+            if (!string.IsNullOrEmpty(folder))
+            {
+                string file = Path.Combine(Path.Combine(folder, "procs"), name + ".sql");
+                if (File.Exists(file)) return File.ReadAllText(file);
+            }
+            try
+            {
+                using (var cmd = Connection.Inner.CreateCommand())
+                {
+                    cmd.CommandText = "SELECT body FROM __procs WHERE name = @n";
+                    cmd.Parameters.Add(new SqliteParameter("@n", name));
+                    if (cmd.ExecuteScalar() is string body) return body;
+                }
+            }
+            catch (SqliteException) { }
+            throw new SqlException(2812, "Could not find stored procedure '" + name + "'.");
+        }
+
+        private void SetReturnValue()
+        {
+            foreach (SqlParameter p in _parameters)
+                if (p.Direction == ParameterDirection.ReturnValue) p.Value = 0;
+        }
+
+        public override int ExecuteNonQuery()
+        {
+            using (var cmd = Build())
+            {
+                try
+                {
+                    int n = cmd.ExecuteNonQuery();
+                    SetReturnValue();
+                    return n;
+                }
+                catch (SqliteException ex) { throw SqlException.From(ex); }
+            }
+        }
+
+        public override object ExecuteScalar()
+        {
+            using (var cmd = Build())
+            {
+                try
+                {
+                    object v = cmd.ExecuteScalar();
+                    SetReturnValue();
+                    return v;
+                }
+                catch (SqliteException ex) { throw SqlException.From(ex); }
+            }
+        }
+
+        public new SqlDataReader ExecuteReader() => ExecuteReader(CommandBehavior.Default);
+
+        public new SqlDataReader ExecuteReader(CommandBehavior behavior)
+        {
+            var cmd = Build();
+            try
+            {
+                var reader = cmd.ExecuteReader(behavior & ~CommandBehavior.CloseConnection);
+                SetReturnValue();
+                return new SqlDataReader(reader, cmd, (behavior & CommandBehavior.CloseConnection) != 0 ? Connection : null);
+            }
+            catch (SqliteException ex)
+            {
+                cmd.Dispose();
+                throw SqlException.From(ex);
+            }
+        }
+
+        protected override DbDataReader ExecuteDbDataReader(CommandBehavior behavior) => ExecuteReader(behavior);
+
+        public object Clone()
+        {
+            var c = new SqlCommand(CommandText, Connection, Transaction) { CommandType = CommandType, CommandTimeout = CommandTimeout };
+            foreach (SqlParameter p in _parameters) c.Parameters.Add((SqlParameter)p.Clone());
+            return c;
+        }
+    }
+}

@@ -1,0 +1,114 @@
+// Stand-in for SQL Server: translates the T-SQL that the program sends into SQLite's dialect
+// (only what the program's statements need).
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Text;
+using System.Text.RegularExpressions;
+
+namespace Microsoft.Data.SqlClient
+{
+    internal static class TSql
+    {
+        private const RegexOptions I = RegexOptions.IgnoreCase;
+
+        /// <summary>A script split at its GO lines.</summary>
+        internal static IEnumerable<string> Batches(string script) =>
+            Regex.Split(script, @"^\s*GO\s*$", RegexOptions.Multiline | I).Where(b => Mask(b, out _).Trim().Trim(';').Trim() != "");
+
+        /// <summary>The text with comments dropped and each string literal replaced by \u0001index\u0002.</summary>
+        private static string Mask(string sql, out List<string> literals)
+        {
+            literals = new List<string>();
+            var sb = new StringBuilder();
+            int i = 0;
+            while (i < sql.Length)
+            {
+                char c = sql[i];
+                if (c == '\'' || ((c == 'N' || c == 'n') && i + 1 < sql.Length && sql[i + 1] == '\'' && (i == 0 || !(char.IsLetterOrDigit(sql[i - 1]) || sql[i - 1] == '_'))))
+                {
+                    int start = c == '\'' ? i : i + 1;
+                    int j = start + 1;
+                    while (j < sql.Length)
+                    {
+                        if (sql[j] == '\'' && j + 1 < sql.Length && sql[j + 1] == '\'') j += 2;
+                        else if (sql[j] == '\'') break;
+                        else j++;
+                    }
+                    literals.Add(sql.Substring(start, Math.Min(j + 1, sql.Length) - start));
+                    sb.Append('\u0001').Append(literals.Count - 1).Append('\u0002');
+                    i = j + 1;
+                }
+                else if (c == '-' && i + 1 < sql.Length && sql[i + 1] == '-')
+                {
+                    while (i < sql.Length && sql[i] != '\n') i++;
+                }
+                else if (c == '/' && i + 1 < sql.Length && sql[i + 1] == '*')
+                {
+                    int end = sql.IndexOf("*/", i + 2, StringComparison.Ordinal);
+                    i = end < 0 ? sql.Length : end + 2;
+                    sb.Append(' ');
+                }
+                else { sb.Append(c); i++; }
+            }
+            return sb.ToString();
+        }
+
+        private static string Unmask(string code, List<string> literals) =>
+            Regex.Replace(code, "\u0001(\\d+)\u0002", m => literals[int.Parse(m.Groups[1].Value)]);
+
+        /// <summary>The names (without @) of the parameters that the SQLite text uses.</summary>
+        internal static IEnumerable<string> ParameterNames(string sqliteText) =>
+            Regex.Matches(Mask(sqliteText, out _), @"(?<![@\w])@(\w+)").Cast<Match>().Select(m => m.Groups[1].Value)
+                 .Distinct(StringComparer.OrdinalIgnoreCase);
+
+        internal static string Translate(string sql)
+        {
+            string s = Mask(sql ?? "", out var lits);
+            s = Regex.Replace(s, @"(\[dbo\]|\bdbo)\s*\.\s*", "", I);
+            s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
+            s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
+            s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
+            s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
+            s = Regex.Replace(s, @"\b(GETDATE|SYSDATETIME)\s*\(\s*\)", "strftime('%Y-%m-%d %H:%M:%f','now','localtime')", I);
+            s = Regex.Replace(s, @"\bSET\s+NOCOUNT\s+(ON|OFF)\b", "", I);
+            s = Regex.Replace(s, @"\bSET\s+TRANSACTION\s+ISOLATION\s+LEVEL\s+(READ\s+UNCOMMITTED|READ\s+COMMITTED|REPEATABLE\s+READ|SNAPSHOT|SERIALIZABLE)\b", "", I);
+            s = Regex.Replace(s, @"\b(WITH\s*)?\(\s*NOLOCK\s*\)", "", I);
+            s = Regex.Replace(s, @"\b(N?VARCHAR|VARBINARY)\s*\(\s*MAX\s*\)", "$1", I);
+            if (Regex.IsMatch(s, @"^\s*CREATE\s+TABLE\b", I))
+            {
+                s = Regex.Replace(s, @"\b(BIGINT|INT|SMALLINT|INTEGER)\s+IDENTITY\s*(\(\s*\d+\s*,\s*\d+\s*\))?(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?(\s+(NON)?CLUSTERED)?", "INTEGER PRIMARY KEY AUTOINCREMENT", I);
+                s = Regex.Replace(s, @"\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", I);
+                s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
+            }
+            s = Top(s);
+            // String concatenation with a literal on either side of +.
+            s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
+            s = Regex.Replace(s, "\\+\\s*(\u0001\\d+\u0002)", "|| $1");
+            if (s.Trim().Trim(';').Trim() == "") s = "SELECT 1 WHERE 0";
+            return Unmask(s, lits);
+        }
+
+        /// <summary>SELECT TOP n ... becomes SELECT ... LIMIT n, at the end of the (sub)query.</summary>
+        private static string Top(string s)
+        {
+            var re = new Regex(@"\bSELECT(\s+DISTINCT)?\s+TOP\s*(\(\s*)?(\d+|@\w+)(\s*\))?(\s+PERCENT)?\s", I);
+            Match m;
+            while ((m = re.Match(s)).Success)
+            {
+                int depth = 0, end = m.Index + m.Length;
+                while (end < s.Length)
+                {
+                    char c = s[end];
+                    if (c == '(') depth++;
+                    else if (c == ')') { if (depth == 0) break; depth--; }
+                    else if (c == ';' && depth == 0) break;
+                    end++;
+                }
+                s = s.Substring(0, m.Index) + "SELECT" + m.Groups[1].Value + " " + s.Substring(m.Index + m.Length, end - m.Index - m.Length).TrimEnd()
+                    + " LIMIT " + m.Groups[3].Value + s.Substring(end);
+            }
+            return s;
+        }
+    }
+}
