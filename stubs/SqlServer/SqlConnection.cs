@@ -16,6 +16,8 @@ namespace Microsoft.Data.SqlClient
         private SqliteConnection _inner;
         internal SqlTransaction Transaction;
 
+        static SqlConnection() { TSqlFunctions.Register(); }
+
         public SqlConnection() { }
         public SqlConnection(string connectionString) { ConnectionString = connectionString; }
 

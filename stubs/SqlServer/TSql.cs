@@ -70,6 +70,10 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
+            s = Regex.Replace(s, @"\bCONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_convert('$1',", I);
+            s = Regex.Replace(s, @"\b(DATEADD|DATEDIFF|DATEPART)\s*\(\s*([A-Za-z_]+)\s*,", m => "tsql_" + m.Groups[1].Value.ToLowerInvariant() + "('" + m.Groups[2].Value + "',", I);
+            s = Regex.Replace(s, @"\b(YEAR|MONTH|DAY)\s*\(", m => "tsql_datepart('" + m.Groups[1].Value + "',", I);
+            s = Regex.Replace(s, @"\b(LEFT|RIGHT)\s*\(", m => "tsql_" + m.Groups[1].Value.ToLowerInvariant() + "(", I);
             s = Regex.Replace(s, @"\b(GETDATE|SYSDATETIME)\s*\(\s*\)", "strftime('%Y-%m-%d %H:%M:%f','now','localtime')", I);
             s = Regex.Replace(s, @"\bSET\s+NOCOUNT\s+(ON|OFF)\b", "", I);
             s = Regex.Replace(s, @"\bSET\s+TRANSACTION\s+ISOLATION\s+LEVEL\s+(READ\s+UNCOMMITTED|READ\s+COMMITTED|REPEATABLE\s+READ|SNAPSHOT|SERIALIZABLE)\b", "", I);

@@ -1,0 +1,189 @@
+// Stand-in for SQL Server: T-SQL functions that SQLite lacks (CONVERT with its date styles, DATEADD,
+// DATEDIFF, DATEPART, YEAR/MONTH/DAY, LEFT/RIGHT, CHARINDEX), as SQLite functions that TSql calls.
+using System;
+using System.Globalization;
+using Mono.Data.Sqlite;
+
+namespace Microsoft.Data.SqlClient
+{
+    internal static class TSqlFunctions
+    {
+        private static bool _registered;
+        internal const string DateFormat = "yyyy-MM-dd HH:mm:ss.fff";
+
+        internal static void Register()
+        {
+            if (_registered) return;
+            _registered = true;
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex) })
+                SqliteFunction.RegisterFunction(t);
+        }
+
+        private static readonly string[] DateStyles = {
+            "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd", "yyyy-MM-ddTHH:mm:ss.FFFFFFF",
+            "dd.MM.yyyy HH:mm:ss", "dd.MM.yyyy HH:mm", "dd.MM.yyyy", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyy.MM.dd", "dd/MM/yyyy", "HH:mm:ss" };
+
+        internal static DateTime? ToDate(object v)
+        {
+            if (v == null || v is DBNull) return null;
+            if (v is DateTime d) return d;
+            if (v is long || v is double) return null;
+            if (DateTime.TryParseExact(Convert.ToString(v, CultureInfo.InvariantCulture).Trim(), DateStyles, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, out d)) return d;
+            return null;
+        }
+
+        internal static string Text(object v) => v == null || v is DBNull ? null : Convert.ToString(v, CultureInfo.InvariantCulture);
+
+        /// <summary>tsql_convert('type', value[, style]).</summary>
+        [SqliteFunction(Name = "tsql_convert", Arguments = -1, FuncType = FunctionType.Scalar)]
+        private sealed class Convert_ : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                string type = Text(args[0]).ToLowerInvariant();
+                object v = args[1];
+                int style = args.Length > 2 && !(args[2] is DBNull) ? Convert.ToInt32(args[2]) : 0;
+                if (v == null || v is DBNull) return DBNull.Value;
+                switch (type)
+                {
+                    case "date":
+                    case "datetime":
+                    case "datetime2":
+                    case "smalldatetime":
+                        var d = ToDate(v);
+                        if (d == null) throw new FormatException("Conversion failed when converting date and/or time from character string.");
+                        return (type == "date" ? d.Value.Date : d.Value).ToString(DateFormat, CultureInfo.InvariantCulture);
+                    case "int": case "bigint": case "smallint": case "tinyint": case "bit":
+                        return Convert.ToInt64(Convert.ToDecimal(v, CultureInfo.InvariantCulture));
+                    case "decimal": case "numeric": case "float": case "real": case "money":
+                        return Convert.ToDouble(v, CultureInfo.InvariantCulture);
+                    default:
+                        var date = style != 0 ? ToDate(v) : null;
+                        if (date == null) return Text(v);
+                        switch (style)
+                        {
+                            case 102: return date.Value.ToString("yyyy.MM.dd", CultureInfo.InvariantCulture);
+                            case 103: return date.Value.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
+                            case 104: return date.Value.ToString("dd.MM.yyyy", CultureInfo.InvariantCulture);
+                            case 108: return date.Value.ToString("HH:mm:ss", CultureInfo.InvariantCulture);
+                            case 112: return date.Value.ToString("yyyyMMdd", CultureInfo.InvariantCulture);
+                            case 120: return date.Value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture);
+                            default: return date.Value.ToString(DateFormat, CultureInfo.InvariantCulture);
+                        }
+                }
+            }
+        }
+
+        private static DateTime Add(string part, long n, DateTime d)
+        {
+            switch (part.ToLowerInvariant())
+            {
+                case "year": case "yy": case "yyyy": return d.AddYears((int)n);
+                case "quarter": case "qq": case "q": return d.AddMonths(3 * (int)n);
+                case "month": case "mm": case "m": return d.AddMonths((int)n);
+                case "week": case "wk": case "ww": return d.AddDays(7 * n);
+                case "hour": case "hh": return d.AddHours(n);
+                case "minute": case "mi": case "n": return d.AddMinutes(n);
+                case "second": case "ss": case "s": return d.AddSeconds(n);
+                default: return d.AddDays(n);
+            }
+        }
+
+        /// <summary>tsql_dateadd('part', n, date).</summary>
+        [SqliteFunction(Name = "tsql_dateadd", Arguments = 3, FuncType = FunctionType.Scalar)]
+        private sealed class DateAdd : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                var d = ToDate(args[2]);
+                if (d == null || args[1] is DBNull) return DBNull.Value;
+                return Add(Text(args[0]), Convert.ToInt64(args[1]), d.Value).ToString(DateFormat, CultureInfo.InvariantCulture);
+            }
+        }
+
+        /// <summary>tsql_datediff('part', start, end): the number of boundaries crossed, as SQL Server counts them.</summary>
+        [SqliteFunction(Name = "tsql_datediff", Arguments = 3, FuncType = FunctionType.Scalar)]
+        private sealed class DateDiff : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                var a = ToDate(args[1]); var b = ToDate(args[2]);
+                if (a == null || b == null) return DBNull.Value;
+                DateTime s = a.Value, e = b.Value;
+                switch (Text(args[0]).ToLowerInvariant())
+                {
+                    case "year": case "yy": case "yyyy": return (long)(e.Year - s.Year);
+                    case "month": case "mm": case "m": return (long)((e.Year - s.Year) * 12 + e.Month - s.Month);
+                    case "hour": case "hh": return (long)(e.Date - s.Date).TotalHours + e.Hour - s.Hour;
+                    case "minute": case "mi": case "n": return (long)Math.Floor((new DateTime(e.Ticks - e.Ticks % TimeSpan.TicksPerMinute) - new DateTime(s.Ticks - s.Ticks % TimeSpan.TicksPerMinute)).TotalMinutes);
+                    case "second": case "ss": case "s": return (long)Math.Floor((new DateTime(e.Ticks - e.Ticks % TimeSpan.TicksPerSecond) - new DateTime(s.Ticks - s.Ticks % TimeSpan.TicksPerSecond)).TotalSeconds);
+                    default: return (long)(e.Date - s.Date).TotalDays;
+                }
+            }
+        }
+
+        /// <summary>tsql_datepart('part', date); YEAR, MONTH and DAY call it too.</summary>
+        [SqliteFunction(Name = "tsql_datepart", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class DatePart : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                var v = ToDate(args[1]);
+                if (v == null) return DBNull.Value;
+                var d = v.Value;
+                switch (Text(args[0]).ToLowerInvariant())
+                {
+                    case "year": case "yy": case "yyyy": return (long)d.Year;
+                    case "quarter": case "qq": case "q": return (long)((d.Month + 2) / 3);
+                    case "month": case "mm": case "m": return (long)d.Month;
+                    case "dayofyear": case "dy": case "y": return (long)d.DayOfYear;
+                    case "weekday": case "dw": return (long)d.DayOfWeek + 1;
+                    case "week": case "wk": case "ww": return (long)CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(d, CalendarWeekRule.FirstDay, DayOfWeek.Sunday);
+                    case "iso_week": case "isowk": case "isoww": return (long)CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(d.AddDays(d.DayOfWeek == DayOfWeek.Sunday ? -3 : 4 - (int)d.DayOfWeek), CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday);
+                    case "hour": case "hh": return (long)d.Hour;
+                    case "minute": case "mi": case "n": return (long)d.Minute;
+                    case "second": case "ss": case "s": return (long)d.Second;
+                    default: return (long)d.Day;
+                }
+            }
+        }
+
+        [SqliteFunction(Name = "tsql_left", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class Left : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                string s = Text(args[0]);
+                if (s == null || args[1] is DBNull) return DBNull.Value;
+                int n = Math.Max(0, Convert.ToInt32(args[1]));
+                return n >= s.Length ? s : s.Substring(0, n);
+            }
+        }
+
+        [SqliteFunction(Name = "tsql_right", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class Right : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                string s = Text(args[0]);
+                if (s == null || args[1] is DBNull) return DBNull.Value;
+                int n = Math.Max(0, Convert.ToInt32(args[1]));
+                return n >= s.Length ? s : s.Substring(s.Length - n);
+            }
+        }
+
+        /// <summary>CHARINDEX(find, text[, start]): 1-based position, 0 when not found, case-insensitive.</summary>
+        [SqliteFunction(Name = "charindex", Arguments = -1, FuncType = FunctionType.Scalar)]
+        private sealed class CharIndex : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                string find = Text(args[0]), s = Text(args[1]);
+                if (find == null || s == null) return DBNull.Value;
+                int start = args.Length > 2 && !(args[2] is DBNull) ? Math.Max(1, Convert.ToInt32(args[2])) : 1;
+                if (start > s.Length) return 0L;
+                return (long)(s.IndexOf(find, start - 1, StringComparison.OrdinalIgnoreCase) + 1);
+            }
+        }
+    }
+}
