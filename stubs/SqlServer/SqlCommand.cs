@@ -43,7 +43,7 @@ namespace Microsoft.Data.SqlClient
             if (Connection == null || Connection.State != ConnectionState.Open)
                 throw new InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.");
             string sql = CommandType == CommandType.StoredProcedure ? ProcedureText(CommandText) : CommandText;
-            string translated = TSql.Translate(sql);
+            string translated = TSql.Translate(sql, Connection.Database);
             var cmd = Connection.Inner.CreateCommand();
             cmd.CommandText = translated;
             var tx = Connection.Transaction;

@@ -62,9 +62,12 @@ namespace Microsoft.Data.SqlClient
             Regex.Matches(Mask(sqliteText, out _), @"(?<![@\w])@(\w+)").Cast<Match>().Select(m => m.Groups[1].Value)
                  .Distinct(StringComparer.OrdinalIgnoreCase);
 
-        internal static string Translate(string sql)
+        internal static string Translate(string sql, string catalog = "")
         {
             string s = Mask(sql ?? "", out var lits);
+            s = Regex.Replace(s, @"\bDB_NAME\s*\(\s*\)", "'" + (catalog ?? "").Replace("'", "''") + "'", I);
+            s = Regex.Replace(s, @"@@VERSION\b", "('Microsoft SQL Server stand-in on SQLite ' || sqlite_version())", I);
+            s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);
             s = Regex.Replace(s, @"(\[dbo\]|\bdbo)\s*\.\s*", "", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);

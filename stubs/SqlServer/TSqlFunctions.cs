@@ -15,7 +15,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -170,6 +170,30 @@ namespace Microsoft.Data.SqlClient
                 int n = Math.Max(0, Convert.ToInt32(args[1]));
                 return n >= s.Length ? s : s.Substring(s.Length - n);
             }
+        }
+
+        /// <summary>SERVERPROPERTY(name): what the program asks of the server; the edition names the stand-in.</summary>
+        [SqliteFunction(Name = "serverproperty", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class ServerProperty : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                switch ((Text(args[0]) ?? "").ToLowerInvariant())
+                {
+                    case "edition": return "SQLite stand-in";
+                    case "productmajorversion": return "16";
+                    case "productversion": return "16.0.0.0";
+                    case "servername": case "machinename": return Environment.MachineName;
+                    default: return DBNull.Value;
+                }
+            }
+        }
+
+        /// <summary>FULLTEXTSERVICEPROPERTY(name): no full-text search here, so 0.</summary>
+        [SqliteFunction(Name = "fulltextserviceproperty", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class FullTextServiceProperty : SqliteFunction
+        {
+            public override object Invoke(object[] args) => 0L;
         }
 
         /// <summary>CHARINDEX(find, text[, start]): 1-based position, 0 when not found, case-insensitive.</summary>
