@@ -5,8 +5,10 @@ using System.Drawing;
 namespace DevExpress.Utils
 {
     /// <summary>The image of an element; a property change goes through SetValue.</summary>
+    [System.ComponentModel.TypeConverter(typeof(System.ComponentModel.ExpandableObjectConverter))]
     public class ImageOptions
     {
+        public Svg.SvgImage SvgImage { get; set; }
         Image image;
         int imageIndex = -1;
         public Image Image { get { return image; } set { SetValue(ref image, value, "Image"); } }

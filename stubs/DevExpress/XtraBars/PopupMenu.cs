@@ -14,6 +14,7 @@ namespace DevExpress.XtraBars
         public LinksInfo LinksPersistInfo { get; private set; }
         public BarManager Manager { get; set; }
         public string Name { get; set; }
+        public MenuDrawMode MenuDrawMode { get; set; }
         public void ShowPopup(Point screenPos)
         {
             var strip = new ContextMenuStrip();

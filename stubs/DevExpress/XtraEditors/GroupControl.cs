@@ -1,16 +1,16 @@
-// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl.
-using System;
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl (a group box).
 using System.ComponentModel;
-using System.Drawing;
 using System.Windows.Forms;
-using DevExpress.XtraEditors.Controls;
 
 namespace DevExpress.XtraEditors
 {
     public class GroupControl : GroupBox, ISupportInitialize
     {
-        public BorderStyles BorderStyle { get; set; }
-        public bool ShowCaption { get; set; } = true;
+        private bool _showCaption = true;
+        private string _caption = "";
+        public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
+        public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -1,10 +1,10 @@
-// Stand-in for the DevExpress library: DevExpress.XtraEditors.LabelControl.
-using System;
-using System.ComponentModel;
-using System.Drawing;
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.LabelControl (a label).
 using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors
 {
-    public class LabelControl : Label { }
+    public class LabelControl : Label
+    {
+        public LabelControl() { AutoSize = true; }
+    }
 }

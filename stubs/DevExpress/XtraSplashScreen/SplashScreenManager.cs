@@ -7,8 +7,21 @@ using System.Windows.Forms;
 namespace DevExpress.XtraSplashScreen
 {
     /// <summary>Overlay forms: a panel laid over the owner control that blocks it until the handle is closed.</summary>
-    public static class SplashScreenManager
+    public class SplashScreenManager : System.ComponentModel.Component
     {
+        /// <summary>The splash form shown now, if any.</summary>
+        public static Form DefaultSplashForm { get; protected set; }
+        public static void CloseForm(bool throwExceptionIfAlreadyClosed)
+        {
+            var f = DefaultSplashForm;
+            if (f == null)
+            {
+                if (throwExceptionIfAlreadyClosed) throw new InvalidOperationException("Splash Form is not displayed");
+                return;
+            }
+            DefaultSplashForm = null;
+            if (!f.IsDisposed) f.Close();
+        }
         class OverlayHandle : IOverlaySplashScreenHandle
         {
             readonly Control panel;
