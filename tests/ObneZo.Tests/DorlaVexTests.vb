@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports DorlaVex
 Imports Microsoft.Data.SqlClient
 Imports Xunit
@@ -52,6 +53,23 @@ Public Class DorlaVexTests
         Assert.Equal("Data Source=srv;Initial Catalog=Forst;Integrated Security=True;MultipleActiveResultSets=true;Encrypt=false", loaded)
         Assert.Equal("Forst", C_ConnStr.GetDBName(loaded))
         Assert.Equal("srv", C_ConnStr.GetServerName(loaded))
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionDialog_Ok_ChecksAndSavesTheConnection()
+        Dim ini As String = Path.Combine(_dir, "ObneZo.ini")
+        File.WriteAllText(ini, "<?xml version=""1.0""?><configuration><connectionStrings></connectionStrings></configuration>")
+        C_ConnStr.IniFilePath = ini
+        C_ConnStr.ConnectionIndex = 0
+        Dim expected As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True;MultipleActiveResultSets=true;Encrypt=false"
+
+        Using f As New F_ConnectionString(False)
+            Dim ok = CType(f.GetType().GetProperty("bbiOK", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DevExpress.XtraBars.BarItem)
+            AddHandler f.Shown, Sub() ok.PerformClick()
+            Assert.True(f.Run(".", "ObneZoTest", True, "", ""))
+            Assert.Equal(expected, f.GetConnectionString)
+        End Using
+        Assert.Equal(expected, C_ConnStr.ConnStr_Load(False))
     End Sub
 
     <Fact>
