@@ -1,0 +1,22 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.FormatInfo.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils
+{
+    public class FormatInfo
+    {
+        public FormatType FormatType { get; set; }
+        public string FormatString { get; set; } = "";
+        /// <summary>Formats a value with FormatString.</summary>
+        public string GetDisplayText(object val)
+        {
+            if (val == null || val is DBNull) return "";
+            if (FormatType != FormatType.None && !string.IsNullOrEmpty(FormatString) && val is IFormattable)
+                return ((IFormattable)val).ToString(FormatString, null);
+            return val.ToString();
+        }
+    }
+}

@@ -1,0 +1,34 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.ComboBoxEdit.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Controls;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class ComboBoxEdit : PopupBaseEdit
+    {
+        protected override RepositoryItemTextEdit CreateProperties() { return new RepositoryItemComboBox(); }
+        public new RepositoryItemComboBox Properties { get { return (RepositoryItemComboBox)base.Properties; } }
+        public event EventHandler SelectedIndexChanged;
+        /// <summary>Index of the item whose value equals EditValue, -1 for none.</summary>
+        public int SelectedIndex
+        {
+            get { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(ItemValue(Properties.Items[i]), EditValue)) return i; return -1; }
+            set { EditValue = value >= 0 && value < Properties.Items.Count ? ItemValue(Properties.Items[value]) : null; }
+        }
+        public object SelectedItem
+        {
+            get { int i = SelectedIndex; return i < 0 ? null : Properties.Items[i]; }
+            set { SelectedIndex = Properties.Items.IndexOf(value); }
+        }
+        protected virtual object ItemValue(object item) { return item; }
+        protected override void OnTextChanged(EventArgs e)
+        {
+            base.OnTextChanged(e);
+            SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
+        }
+    }
+}

@@ -1,0 +1,25 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItem.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItem : Component, ISupportInitialize
+    {
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceReadOnly { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceFocused { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDisabled { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.FormatInfo DisplayFormat { get; } = new DevExpress.Utils.FormatInfo();
+        public DevExpress.Utils.FormatInfo EditFormat { get; } = new DevExpress.Utils.FormatInfo();
+        public bool AutoHeight { get; set; } = true;
+        public virtual bool ReadOnly { get; set; }
+        public ExportMode ExportMode { get; set; }
+        public bool AllowHtmlDraw { get; set; }
+        public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+}

@@ -1,0 +1,86 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.TextEdit.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Controls;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class TextEdit : TextBox
+    {
+        object editValue;
+        bool syncing;
+        RepositoryItemTextEdit properties;
+        public TextEdit() { properties = CreateProperties(); }
+        protected virtual RepositoryItemTextEdit CreateProperties() { return new RepositoryItemTextEdit(); }
+        public RepositoryItemTextEdit Properties { get { return properties; } }
+        public event EventHandler EditValueChanged;
+        public event ChangingEventHandler EditValueChanging;
+        public event InvalidValueExceptionEventHandler InvalidValue;
+        public string ToolTip { get; set; }
+        public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
+        public string ErrorText { get; set; }
+        public object OldEditValue { get; private set; }
+        public bool IsModified { get; set; }
+        /// <summary>The value; setting it shows its display text and raises EditValueChanging/EditValueChanged.</summary>
+        [DefaultValue(null)]
+        public virtual object EditValue
+        {
+            get { return editValue; }
+            set { SetEditValue(value, true); }
+        }
+        void SetEditValue(object value, bool updateText)
+        {
+            if (Equals(editValue, value)) return;
+            ChangingEventArgs e = new ChangingEventArgs(editValue, value);
+            EditValueChanging?.Invoke(this, e);
+            if (e.Cancel) { if (!updateText) ShowValue(); return; }
+            OldEditValue = editValue;
+            editValue = e.NewValue;
+            if (updateText) ShowValue();
+            IsModified = true;
+            EditValueChanged?.Invoke(this, EventArgs.Empty);
+        }
+        void ShowValue()
+        {
+            syncing = true;
+            try { base.Text = FormatEditValue(editValue); } finally { syncing = false; }
+        }
+        protected virtual string FormatEditValue(object value)
+        {
+            if (value == null || value is DBNull) return "";
+            return (Focused ? Properties.EditFormat : Properties.DisplayFormat).GetDisplayText(value);
+        }
+        /// <summary>Turns typed text into the value (the text itself for a plain text editor).</summary>
+        protected virtual object ParseEditValue(string text) { return text; }
+        protected override void OnTextChanged(EventArgs e)
+        {
+            if (!syncing) SetEditValue(ParseEditValue(base.Text), false);
+            base.OnTextChanged(e);
+        }
+        public event SpinEventHandler Spin;
+        /// <summary>The Up/Down keys and the mouse wheel raise Spin.</summary>
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            if ((e.KeyCode == Keys.Up || e.KeyCode == Keys.Down) && !Multiline && Spin != null)
+            {
+                SpinEventArgs a = new SpinEventArgs(e.KeyCode == Keys.Up);
+                Spin(this, a);
+                e.Handled = a.Handled;
+            }
+            base.OnKeyDown(e);
+        }
+        protected override void OnMouseWheel(MouseEventArgs e)
+        {
+            if (Spin != null && e.Delta != 0) Spin(this, new SpinEventArgs(e.Delta > 0));
+            base.OnMouseWheel(e);
+        }
+        public bool DoValidate() { return true; }
+        public Size CalcBestSize()
+        {
+            return TextRenderer.MeasureText(Text ?? "", Font) + new Size(6, 4);
+        }
+    }
+}

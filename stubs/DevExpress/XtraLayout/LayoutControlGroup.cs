@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraLayout.LayoutControlGroup.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraLayout
+{
+    public class LayoutControlGroup : BaseLayoutItem
+    {
+    }
+}
