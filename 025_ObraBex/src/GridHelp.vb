@@ -445,6 +445,17 @@ Public Class GridHelp
         Next item
         Return Nothing
     End Function
+    ' From 033_IxreTro's GridHelp (its twin): New adds it as the PopupMenuShowing handler.
+    Private Sub gvMain_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+#Region "Dialog-Design's ViewColums ContextMenu"
+        If e.MenuType = GridMenuType.Column Then
+            Dim menu As DevExpress.XtraGrid.Menu.GridViewColumnMenu = e.Menu
+            ' The column header menu is replaced entirely by the single reset entry.
+            menu.Items.Clear()
+            e.Menu.Items.Add(New DevExpress.Utils.Menu.DXMenuItem("Auf ursprüngliche Größe und Stellung zurücksetzen.", AddressOf SetDefaultSizeAndPosition))
+        End If
+#End Region
+    End Sub
     Private Sub SetDefaultSizeAndPosition(sender As Object, e As EventArgs)
         defaulPositionSize()
         Left = CInt(_MasterLeft + (_MasterWidth / 2) - (Width / 2))

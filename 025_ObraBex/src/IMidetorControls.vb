@@ -5,6 +5,7 @@ Public Enum MidetorCaptionPosition
     Top
     NoCaption
     InlineCaption
+    Right
 End Enum
 Public Enum MidetorEditorSize
     Normal
@@ -29,7 +30,7 @@ Public Interface IMidetorControls
     Event ValuePressEnter()
     Event ValuePressTab(ByVal forward As Boolean)
 
-    ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl
+    ReadOnly Property Editor As System.Windows.Forms.Control
     ReadOnly Property Label As DevExpress.XtraEditors.LabelControl
     Sub SetToolTipDelegate(ByVal toolTip As ToolTipDelegate)
     Sub SetCustStringDelegate(ByVal custString As CustStringDelegate)

@@ -4,7 +4,7 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 
-Public Class MidetorDateEdit
+Partial Public Class MidetorDateEdit
     Implements IMidetorControls
 
     ''' <summary>
@@ -242,7 +242,7 @@ Public Class MidetorDateEdit
 
     <Category("MidetorControlLib")>
     <Browsable(False)>
-    Public ReadOnly Property Editor As BaseControl Implements IMidetorControls.Editor
+    Public ReadOnly Property Editor As System.Windows.Forms.Control Implements IMidetorControls.Editor
         Get
             Return Me.teValue
         End Get

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Globalization
 Imports DevExpress.Utils
 
-Public Class MidetorNumberEdit
+Partial Public Class MidetorNumberEdit
     Implements IMidetorControls
 
     ''' <summary>
@@ -133,7 +133,7 @@ Public Class MidetorNumberEdit
 
     <Category("MidetorControlLib")>
     <Browsable(False)>
-    Public ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl Implements IMidetorControls.Editor
+    Public ReadOnly Property Editor As System.Windows.Forms.Control Implements IMidetorControls.Editor
         Get
             Return teValue
         End Get

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.Utils
 
-Public Class MidetorRtfEdit
+Partial Public Class MidetorRtfEdit
     Implements IMidetorControls
 
 #Region "Parameter"
@@ -185,7 +185,7 @@ Public Class MidetorRtfEdit
     End Property
     <ComponentModel.Category("MidetorControlLib")>
     <ComponentModel.Browsable(False)>
-    Public ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl Implements IMidetorControls.Editor
+    Public ReadOnly Property Editor As System.Windows.Forms.Control Implements IMidetorControls.Editor
         Get
             Return meValue
         End Get

@@ -251,7 +251,7 @@ Public Class MidetorTextEdit
 
     <Category("MidetorControlLib")>
     <Browsable(False)>
-    Public ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl Implements IMidetorControls.Editor
+    Public ReadOnly Property Editor As System.Windows.Forms.Control Implements IMidetorControls.Editor
         Get
             Return Me.teValue
         End Get

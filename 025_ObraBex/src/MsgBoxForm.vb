@@ -60,23 +60,23 @@ Public Class MsgBoxForm
         ' is DefaultButton2 and 512 is DefaultButton3. Bit 4 is checked first, so it wins over the
         ' other bits.
         BinaryCode = Convert.ToString(Typ, 2)
-        If Left(Right(StrDup(3, "0") & BinaryCode, 3), 1) = "1" Then
+        If Strings.Left(Strings.Right(StrDup(3, "0") & BinaryCode, 3), 1) = "1" Then
             _Typ = MsgBoxTyp.Sicher
             PictureEdit1.Image = SystemIcons.Exclamation.ToBitmap
             ' With bit 256 set, btn1 (No) gets focus. Otherwise btn2 (Yes) does.
-            _ActiveButton = IIf(Left(Right(StrDup(9, "0") & BinaryCode, 9), 1) = "1", 1, 2)
+            _ActiveButton = IIf(Strings.Left(Strings.Right(StrDup(9, "0") & BinaryCode, 9), 1) = "1", 1, 2)
             btn1.Text = _textNo ' "Nein"
             btn2.Visible = True
             btn2.Text = _textYes ' "Ja"
             btn3.Visible = False
-        ElseIf Right(BinaryCode, 2) = "11" Then
+        ElseIf Strings.Right(BinaryCode, 2) = "11" Then
             _Typ = MsgBoxTyp.SicherAbrech
             PictureEdit1.Image = SystemIcons.Exclamation.ToBitmap
             ' Bit 256 focuses btn2 (No) and bit 512 focuses btn1 (Cancel). With neither bit, btn3
             ' (Yes) gets focus.
-            If Left(Right(StrDup(9, "0") & BinaryCode, 9), 1) = "1" Then
+            If Strings.Left(Strings.Right(StrDup(9, "0") & BinaryCode, 9), 1) = "1" Then
                 _ActiveButton = 2
-            ElseIf Left(Right(StrDup(10, "0") & BinaryCode, 10), 1) = "1" Then
+            ElseIf Strings.Left(Strings.Right(StrDup(10, "0") & BinaryCode, 10), 1) = "1" Then
                 _ActiveButton = 1
             Else
                 _ActiveButton = 3
@@ -86,7 +86,7 @@ Public Class MsgBoxForm
             btn2.Text = _textNo ' "Nein"
             btn3.Visible = True
             btn3.Text = _textYes ' "Ja"
-        ElseIf Left(Right(StrDup(5, "0") & BinaryCode, 5), 1) = "1" Then
+        ElseIf Strings.Left(Strings.Right(StrDup(5, "0") & BinaryCode, 5), 1) = "1" Then
             _Typ = MsgBoxTyp.Fehler
             PictureEdit1.Image = SystemIcons.Error.ToBitmap
             _ActiveButton = 1

@@ -210,7 +210,7 @@ Public Class WfpCheckEdit
   End Property
 
   <Category("WfpControlLib"), Browsable(False)>
-  ReadOnly Property Editor As DevExpress.XtraEditors.BaseControl Implements IWfpControls.Editor
+  ReadOnly Property Editor As System.Windows.Forms.Control Implements IWfpControls.Editor
     Get
       Return cbValue
     End Get

@@ -7,7 +7,7 @@ Imports DevExpress.XtraEditors
 ''' DO NOT USE DIRECTLY. Only inherit from it, use WfpControls.
 ''' </summary>
 ''' <remarks>We do not use ComponentModel because it is not compable with "Default Value" attribute (prevents current value to be serialized)</remarks>
-Friend Class WfpControls
+Partial Friend Class WfpControls
 
     ''' <summary>
     ''' Color is a value type read once at type initialization, so a later skin change does not
@@ -87,7 +87,7 @@ Friend Class WfpControls
 
         ' This leaves before the assignment, so _activeEditor only changes when the keyboard
         ' is shown and otherwise keeps the editor focused before.
-        If (Not ucKeyBoard.KeyboardEnabled OrElse ucWfp.ValueKeyboardDisabled) Then Exit Sub
+        If (Not ucKeyBoard.KeyboardEnabled OrElse CBool(If(ucWfp.GetType().GetProperty("ValueKeyboardDisabled")?.GetValue(ucWfp), False))) Then Exit Sub
 
         _activeEditor = ucWfp
         Dim cont1 As Object = ucWfp.Editor

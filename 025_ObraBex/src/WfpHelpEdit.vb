@@ -240,7 +240,7 @@ Partial Public Class WfpHelpEdit
 
     <Category("WfpControlLib"),
      Browsable(False)>
-    Public ReadOnly Property Editor As BaseControl Implements IWfpControls.Editor
+    Public ReadOnly Property Editor As System.Windows.Forms.Control Implements IWfpControls.Editor
         Get
             Return teValue
         End Get
@@ -936,7 +936,7 @@ Partial Public Class WfpHelpEdit
                     If _ValueKeyPress = False Then
                         bRet = True
                     Else
-                        ucMssgBox.v("Der eingetragene Wert ist ungültig!" & vbCrLf & "Oder: Es sind keine Werte auswählbar!" & If(lcCaption.Text = "", "", vbCrLf & "[" & lcCaption.Text & "]"), , ucMssgBox.ucMssgBoxTyp.Fehler, _Language, , 100)
+                        ucMssgBox.v("Der eingetragene Wert ist ungültig!" & vbCrLf & "Oder: Es sind keine Werte auswählbar!" & If(lcCaption.Text = "", "", vbCrLf & "[" & lcCaption.Text & "]"), "", ucMssgBox.ucMssgBoxTyp.Fehler, _Language, "", 100)
                     End If
                 End If
             End If
@@ -1035,7 +1035,7 @@ Partial Public Class WfpHelpEdit
                 ' An empty selection is reported, and focus moves on as after Enter unless
                 ' _ValueAllowEmptyGrid is set.
                 If dt.Rows.Count = 0 And Not _ValueAllowEmptyGrid Then
-                    ucMssgBox.v("Die Auswahl enthält keine Werte.", , ucMssgBox.ucMssgBoxTyp.Info, _Language, , 100)
+                    ucMssgBox.v("Die Auswahl enthält keine Werte.", "", ucMssgBox.ucMssgBoxTyp.Info, _Language, "", 100)
                     If ValuePressEnterEvent Is Nothing Then
                         SendKeys.Send("{TAB}")
                     Else

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 
 <System.ComponentModel.Designer(GetType(ucHelpDesigner))>
 <DefaultEvent("ValueChanged")>
-Public Class ucHelp
+Partial Public Class ucHelp
     <Browsable(False)>
     Public Event ValueEditChanged()
 
@@ -870,7 +870,7 @@ Public Class ucHelp
                     ' The error box appears only when the user typed since the last resolve.
                     ' Otherwise the entry is accepted as it stands.
                     If _ValueKeyPress = True Then
-                        ucMssgBox.Show("Der eingetragene Wert ist ungültig!" & vbCrLf &
+                        ucMssgBox.v("Der eingetragene Wert ist ungültig!" & vbCrLf &
                              "Oder: Es sind keine Werte auswählbar!" & IIf(lbHeader.Text = "", "", vbCrLf & "[" & lbHeader.Text & "]"), "", ucMssgBox.ucMssgBoxTyp.Fehler, "DE", "", 100)
                     Else
                         ok = True
@@ -962,7 +962,7 @@ Public Class ucHelp
             ' An empty list is allowed only with ValueAllowEmptyGrid. Otherwise an info box is
             ' shown and focus moves on.
             If dt.Rows.Count = 0 And _ValueAllowEmptyGrid = False Then
-                ucMssgBox.Show("Die Auswahl enthält keine Werte.", "", ucMssgBox.ucMssgBoxTyp.Info, "DE", "", 100)
+                ucMssgBox.v("Die Auswahl enthält keine Werte.", "", ucMssgBox.ucMssgBoxTyp.Info, "DE", "", 100)
                 If CType(txtValue.Parent, ucHelp).ValuePressEnterEvent Is Nothing Then
                     SendKeys.Send("{TAB}") : Exit Sub
                 Else

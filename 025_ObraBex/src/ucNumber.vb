@@ -2,7 +2,7 @@ Imports System.ComponentModel
 
 <Designer(GetType(ucNumberDesigner))>
 <DefaultEvent("ValueChanged")>
-Public Class ucNumber
+Partial Public Class ucNumber
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     <Browsable(False)>
@@ -516,8 +516,8 @@ Public Class ucNumber
     Private Function Valid(ByVal bolChange As Boolean) As Boolean
         Valid = True
         'WfpGenErlfoDe 29112019 korrigierte Übernahme
-        If Right(txtValue.Text, 1) = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then
-            txtValue.Text = Left(txtValue.Text, Len(txtValue.Text) - 1)
+        If Strings.Right(txtValue.Text, 1) = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then
+            txtValue.Text = Strings.Left(txtValue.Text, Len(txtValue.Text) - 1)
         End If
         'WfpGenErlfoDe 29112019 korrigierte Übernahme
         If IsNumeric(txtValue.Text) Then

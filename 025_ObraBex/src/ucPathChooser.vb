@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports DevExpress.XtraBars.Ribbon
 
-Public Class ucPathChooser
+Partial Public Class ucPathChooser
 
     Public Event ValuePressEnter()
     Public Event ValuePressCtrl()

@@ -5,7 +5,7 @@ Imports System.ComponentModel
 ''' designer.
 ''' </summary>
 <Designer(GetType(ucTextDesigner)), DefaultEvent("ValueChanged")>
-Public Class ucText
+Partial Public Class ucText
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     <Browsable(False)>

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors
 
-Public Class ucKeyBoard
+Partial Public Class ucKeyBoard
     Public Shared Property KeyboardEnabled As Boolean = False
     Public Sub New()
 

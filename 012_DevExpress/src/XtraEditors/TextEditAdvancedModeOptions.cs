@@ -4,9 +4,11 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Drawing.Design;
 using System.Windows.Forms;
+#if !DX_STANDIN
 using DevExpress.Data.Async;
 using DevExpress.Data.Async.Helpers;
 using DevExpress.Data.Filtering;
+#endif
 using DevExpress.Utils;
 using DevExpress.Utils.Serializing;
 using DevExpress.XtraEditors.Repository;
@@ -15,7 +17,9 @@ namespace DevExpress.XtraEditors {
 	/// This converter hides the auto-complete properties for editors other than the basic text,
 	/// button and memo editors.
 	/// </summary>
+#if !DX_STANDIN
 	[TypeConverter(typeof(AdvancedModeOptionsObjectConverter))]
+#endif
 	public class TextEditAdvancedModeOptions {
 		DefaultBoolean useDirectXPaint, allowCaretAnimation, allowSelectionAnimation;
 		AutoCompleteSource autoCompleteSource;
@@ -159,7 +163,9 @@ namespace DevExpress.XtraEditors {
 		}
 		void OnLabelChanged() {
 			// The edit controller, when present, is told directly so the embedded label refreshes.
+#if !DX_STANDIN
 			Owner.OwnerEdit?.EditController?.OnLabelChanged();
+#endif
 			OnPropertyChanged();
 		}
 		void ResetLabelAppearance() {
@@ -246,6 +252,7 @@ namespace DevExpress.XtraEditors {
 			AutoCompleteSource = AutoCompleteSource.None;
 		}
 	}
+#if !DX_STANDIN
 	public class AdvancedModeOptionsObjectConverter : ExpandableObjectConverter {
 		static readonly string DevExpressPrefix = "DevExpress";
 		static readonly string AutoCompleteSourceDisplayName = "AutoCompleteSource";
@@ -282,4 +289,5 @@ namespace DevExpress.XtraEditors {
 			return new PropertyDescriptorCollection(filteredDescriptors.ToArray());
 		}
 	}
+#endif
 }

@@ -8,7 +8,18 @@ namespace DevExpress.Utils
 {
     public class AppearanceObject
     {
-        public Font Font { get; set; }
+        public event EventHandler Changed;
+        Font font;
+        public Font Font { get { return font; } set { font = value; Changed?.Invoke(this, EventArgs.Empty); } }
+        public void Assign(AppearanceObject source)
+        {
+            if (source == null) return;
+            font = source.Font; ForeColor = source.ForeColor; BackColor = source.BackColor;
+            FontSizeDelta = source.FontSizeDelta; FontStyleDelta = source.FontStyleDelta;
+            Changed?.Invoke(this, EventArgs.Empty);
+        }
+        public void Reset() { font = null; ForeColor = Color.Empty; BackColor = Color.Empty; FontSizeDelta = 0; FontStyleDelta = FontStyle.Regular; }
+        public bool ShouldSerialize() { return font != null || !ForeColor.IsEmpty || !BackColor.IsEmpty || FontSizeDelta != 0 || FontStyleDelta != FontStyle.Regular; }
         public Color ForeColor { get; set; }
         public Color BackColor { get; set; }
         public int FontSizeDelta { get; set; }

@@ -8,5 +8,15 @@ namespace DevExpress.Utils
 {
     public class ImageCollection : Component
     {
+        public ImageCollection() { }
+        public ImageCollection(IContainer container) { container?.Add(this); }
+        public Size ImageSize { get; set; } = new Size(16, 16);
+        public ImageCollectionImages Images { get; } = new ImageCollectionImages();
+        /// <summary>Loads the images of a stored image strip.</summary>
+        public ImageCollectionStreamer ImageStream
+        {
+            get { return new ImageCollectionStreamer(Images.ToArray()); }
+            set { Images.Clear(); if (value != null) Images.AddRange(value.Images); }
+        }
     }
 }

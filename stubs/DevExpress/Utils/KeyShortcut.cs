@@ -8,6 +8,7 @@ namespace DevExpress.Utils
 {
     public class KeyShortcut
     {
+        public KeyShortcut() : this(Keys.None) { }
         public KeyShortcut(Keys key) { Key = key; }
         public Keys Key { get; }
     }

@@ -8,5 +8,8 @@ namespace DevExpress.XtraEditors
 {
     public class GroupControl : GroupBox
     {
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
+        public bool ShowCaption { get; set; } = true;
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
     }
 }

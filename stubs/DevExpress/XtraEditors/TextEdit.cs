@@ -8,12 +8,14 @@ using DevExpress.XtraEditors.Repository;
 
 namespace DevExpress.XtraEditors
 {
-    public class TextEdit : TextBox
+    public class TextEdit : BaseEdit
     {
         object editValue;
         bool syncing;
         RepositoryItemTextEdit properties;
-        public TextEdit() { properties = CreateProperties(); }
+        public TextEdit() { properties = CreateProperties(); properties.OwnerEdit = this; }
+        /// <summary>Paint engines are not rebuilt; nothing to switch.</summary>
+        protected internal void CheckPaintEngineChanged(DevExpress.Utils.DefaultBoolean useDirectX) { }
         protected virtual RepositoryItemTextEdit CreateProperties() { return new RepositoryItemTextEdit(); }
         public RepositoryItemTextEdit Properties { get { return properties; } }
         public event EventHandler EditValueChanged;

@@ -8,5 +8,8 @@ namespace DevExpress.XtraEditors
 {
     public class XtraForm : Form
     {
+        public DevExpress.XtraEditors.FormIconOptions IconOptions { get; }
+        public XtraForm() { IconOptions = new FormIconOptions(this); }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

@@ -8,5 +8,6 @@ namespace DevExpress.XtraEditors
 {
     public class XtraUserControl : UserControl
     {
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

@@ -3,7 +3,9 @@ namespace DevExpress.XtraEditors.Controls {
 	using System.ComponentModel;
 	using DevExpress.Skins;
 	using DevExpress.Utils;
+#if !DX_STANDIN
 	using DevExpress.Utils.Controls;
+#endif
 	using DevExpress.Utils.Serializing;
 	/// <summary>
 	/// Editor button image settings adding an EnableTransparency flag that is copied, reset and

@@ -5,6 +5,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using DevExpress.Utils;
+#if !DX_STANDIN
 using DevExpress.Utils.Drawing;
 using DevExpress.Utils.Drawing.Helpers;
 using DevExpress.Utils.Serializing;
@@ -473,6 +474,7 @@ namespace DevExpress.XtraEditors.Drawing {
 	   StepProgressBarItemIndicatorCustomDrawEventArgs e
    );
 }
+#endif
 namespace DevExpress.XtraEditors.Mask {
 	/// <summary>
 	/// Default is 0, so an uninitialised value means Default rather than None. None is the explicit
@@ -530,6 +532,7 @@ namespace DevExpress.XtraEditors.Controls {
 		FirstFourDayWeek = 2
 	}
 }
+#if !DX_STANDIN
 namespace DevExpress.XtraEditors.Controls.StepProgressBar {
 	/// <summary>
 	/// Values are explicit, with Default = 0, so a zero-initialised field means Default.
@@ -693,6 +696,7 @@ namespace DevExpress.XtraEditors.Internal {
 		Image Load();
 	}
 }
+#endif
 namespace DevExpress.XtraEditors.Mask {
 	public enum MaskType {
 		None,
@@ -724,6 +728,7 @@ namespace DevExpress.XtraEditors.Mask.Design {
 		TValue Edit(TValue value);
 	}
 }
+#if !DX_STANDIN
 namespace DevExpress.XtraEditors.Popup {
 	public delegate void PopupAllowClickEventHandler(object sender, PopupAllowClickEventArgs e);
 	public delegate void EnterColorEventHandler(object sender, EnterColorEventArgs e);
@@ -862,3 +867,4 @@ namespace DevExpress.XtraEditors.Popups {
 		void Invalidate();
 	}
 }
+#endif

@@ -17,5 +17,6 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.CheckStyles CheckStyle { get; set; }
         public System.Drawing.Image PictureChecked { get; set; }
         public System.Drawing.Image PictureUnchecked { get; set; }
+        public DevExpress.XtraEditors.CheckBoxOptions CheckBoxOptions { get; } = new DevExpress.XtraEditors.CheckBoxOptions();
     }
 }

@@ -10,9 +10,16 @@ namespace DevExpress.XtraEditors.Repository
     {
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MaxValue;
+        public DateTime MinDate { get { return MinValue; } set { MinValue = value; } }
+        public DateTime MaxDate { get { return MaxValue; } set { MaxValue = value; } }
         public bool ShowWeekNumbers { get; set; }
         public DevExpress.Utils.DefaultBoolean CalendarTimeEditing { get; set; }
         public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
+        public CalendarView CalendarView { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHeader { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHeaderHighlight { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHighlight { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject AppearanceWeekNumber { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }

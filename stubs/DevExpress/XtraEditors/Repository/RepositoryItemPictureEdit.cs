@@ -11,6 +11,8 @@ namespace DevExpress.XtraEditors.Repository
         public bool AllowFocused { get; set; } = true;
         public bool ShowMenu { get; set; } = true;
         public DevExpress.XtraEditors.Controls.PictureSizeMode SizeMode { get; set; }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public System.Drawing.ContentAlignment PictureAlignment { get; set; } = System.Drawing.ContentAlignment.MiddleCenter;
         public int ZoomPercent { get; set; } = 100;
     }
 }

@@ -1,0 +1,21 @@
+// Stand-in for the DevExpress library: DevExpress.LookAndFeel.DXSkinColors.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.LookAndFeel
+{
+    public static class DXSkinColors
+    {
+        /// <summary>The skins' fill colours (fixed values here).</summary>
+        public static class FillColors
+        {
+            public static Color Danger { get { return Color.FromArgb(0xE8, 0x11, 0x23); } }
+            public static Color Warning { get { return Color.FromArgb(0xFF, 0xB9, 0x00); } }
+            public static Color Success { get { return Color.FromArgb(0x10, 0x7C, 0x10); } }
+            public static Color Primary { get { return Color.FromArgb(0x00, 0x78, 0xD4); } }
+            public static Color Question { get { return Color.FromArgb(0x00, 0x78, 0xD4); } }
+        }
+    }
+}

@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.Design.ImageIndexesEditor.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils.Design
+{
+    public class ImageIndexesEditor : System.Drawing.Design.UITypeEditor
+    {
+    }
+}

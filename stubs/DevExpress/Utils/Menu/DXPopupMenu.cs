@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.Menu.DXPopupMenu.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils.Menu
+{
+    public class DXPopupMenu : DXSubMenuItem
+    {
+    }
+}

@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.WindowsFormsSettings.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors
+{
+    public static class WindowsFormsSettings
+    {
+        public static Font DefaultFont { get; set; } = Control.DefaultFont;
+    }
+}

@@ -1,0 +1,15 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsBehavior
+    {
+        public bool AllowIncrementalSearch { get; set; }
+        public bool Editable { get; set; } = true;
+        public bool ReadOnly { get; set; }
+    }
+}

@@ -1,0 +1,19 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsView.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsView
+    {
+        public bool ShowGroupPanel { get; set; } = true;
+        public bool ShowAutoFilterRow { get; set; }
+        public bool ShowFooter { get; set; }
+        public bool ShowPreview { get; set; }
+        public bool ColumnAutoWidth { get; set; } = true;
+        public GroupFooterShowMode GroupFooterShowMode { get; set; }
+        public bool UseParentAutoScaleFactor { get; set; }
+    }
+}

@@ -1,0 +1,15 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
+{
+    public class GridHitInfo
+    {
+        public bool InRow { get { return RowHandle >= 0; } }
+        public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        public DevExpress.XtraGrid.Columns.GridColumn Column { get; set; }
+    }
+}
