@@ -13,3 +13,11 @@ End Class
 Public Class ucCheckboxDesigner
     Inherits ControlDesigner
 End Class
+
+Public Class ucDateGALBEVIKDesigner
+    Inherits ControlDesigner
+End Class
+
+Public Class ucTextGALBEVIKDesigner
+    Inherits ControlDesigner
+End Class
