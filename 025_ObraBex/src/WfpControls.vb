@@ -7,7 +7,7 @@ Imports DevExpress.XtraEditors
 ''' DO NOT USE DIRECTLY. Only inherit from it, use WfpControls.
 ''' </summary>
 ''' <remarks>We do not use ComponentModel because it is not compable with "Default Value" attribute (prevents current value to be serialized)</remarks>
-Partial Friend Class WfpControls
+Friend Class WfpControls
 
     ''' <summary>
     ''' Color is a value type read once at type initialization, so a later skin change does not

@@ -6,7 +6,7 @@ Imports DevExpress.XtraEditors.Repository
 
 <Designer(GetType(ucCheckboxDesigner))>
 <DefaultEvent("ValueChanged")>
-Partial Public Class ucCheckbox
+Public Class ucCheckbox
     Public Delegate Sub ValueChangedEventHandler()
     Public Delegate Sub ValueEditChangedEventHandler()
     Public Delegate Sub ValuePressTabEventHandler(ByVal forward As Boolean)

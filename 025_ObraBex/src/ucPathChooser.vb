@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports DevExpress.XtraBars.Ribbon
 
-Partial Public Class ucPathChooser
+Public Class ucPathChooser
 
     Public Event ValuePressEnter()
     Public Event ValuePressCtrl()

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports DevExpress.XtraEditors
 
-Partial Public Class ucKeyBoard
+Public Class ucKeyBoard
     Public Shared Property KeyboardEnabled As Boolean = False
     Public Sub New()
 
