@@ -87,7 +87,7 @@ Friend Class WfpControls
 
         ' This leaves before the assignment, so _activeEditor only changes when the keyboard
         ' is shown and otherwise keeps the editor focused before.
-        If (Not ucKeyBoard.KeyboardEnabled OrElse ucWfp.ValueKeyboardDisabled) Then Exit Sub
+        If (Not ucKeyBoard.KeyboardEnabled OrElse CBool(If(ucWfp.GetType().GetProperty("ValueKeyboardDisabled")?.GetValue(ucWfp), False))) Then Exit Sub
 
         _activeEditor = ucWfp
         Dim cont1 As Object = ucWfp.Editor

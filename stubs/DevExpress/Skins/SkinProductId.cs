@@ -3,5 +3,5 @@ using System;
 
 namespace DevExpress.Skins
 {
-    public enum SkinProductId { Common, Editors, Bars, Ribbon, Grid }
+    public enum SkinProductId { Common, Editors, Bars, Ribbon, Grid, Docking, Navigation, Form }
 }

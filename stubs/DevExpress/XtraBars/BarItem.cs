@@ -12,6 +12,7 @@ namespace DevExpress.XtraBars
         public int Id { get; set; }
         public string Name { get; set; } = "";
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
+        public object Tag { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public event ItemClickEventHandler ItemClick;
@@ -28,6 +29,10 @@ namespace DevExpress.XtraBars
                 return _strip;
             }
         }
-        public void PerformClick() => ItemClick?.Invoke(this, new ItemClickEventArgs(this, null));
+        /// <summary>Raises ItemClick when the item is enabled.</summary>
+        public void PerformClick()
+        {
+            if (Enabled) ItemClick?.Invoke(this, new ItemClickEventArgs(this, null));
+        }
     }
 }

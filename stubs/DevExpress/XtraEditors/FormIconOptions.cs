@@ -9,8 +9,9 @@ namespace DevExpress.XtraEditors
     public class FormIconOptions
     {
         private readonly Form _form;
-        internal FormIconOptions(Form form) { _form = form; }
+        public FormIconOptions(Form form) { _form = form; }
         public Icon Icon { get => _form.Icon; set { if (value != null) _form.Icon = value; } }
+        public bool ShowIcon { get => _form.ShowIcon; set => _form.ShowIcon = value; }
         public Image Image { get; set; }
         public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
     }

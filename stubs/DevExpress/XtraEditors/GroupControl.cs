@@ -8,6 +8,7 @@ namespace DevExpress.XtraEditors
     {
         private bool _showCaption = true;
         private string _caption = "";
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
         public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }

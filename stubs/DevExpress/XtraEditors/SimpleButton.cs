@@ -16,5 +16,7 @@ namespace DevExpress.XtraEditors
         public SimpleButtonImageOptions ImageOptions { get; private set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public AppearanceObject Appearance { get; private set; }
+        public string ToolTip { get; set; }
+        public bool AllowFocus { get { return GetStyle(ControlStyles.Selectable); } set { SetStyle(ControlStyles.Selectable, value); } }
     }
 }

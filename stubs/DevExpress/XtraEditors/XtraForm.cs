@@ -9,5 +9,6 @@ namespace DevExpress.XtraEditors
         private FormIconOptions _iconOptions;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public FormIconOptions IconOptions => _iconOptions ?? (_iconOptions = new FormIconOptions(this));
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

@@ -1,6 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.GridControl.
 using System;
+using System.Collections.Generic;
 using System.Collections.ObjectModel;
+using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
@@ -15,8 +17,10 @@ namespace DevExpress.XtraGrid
     /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
     /// child controls, but a text box while a cell is edited.
     /// </summary>
-    public class GridControl : Control
+    public class GridControl : Control, ISupportInitialize
     {
+        /// <summary>The handle of no row (as the view returns when a search finds none).</summary>
+        public const int InvalidRowHandle = int.MinValue;
         BaseView mainView;
         object dataSource;
         int topRow;
@@ -34,6 +38,17 @@ namespace DevExpress.XtraGrid
 
         public Collection<BaseView> Views { get; private set; }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+        public ViewList ViewCollection { get; } = new ViewList();
+        public RepositoryItemList RepositoryItems { get; } = new RepositoryItemList();
+        public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
+        public bool UseEmbeddedNavigator { get; set; }
+        public bool ShowOnlyPredefinedDetails { get; set; }
+        public GridLevelTree LevelTree { get; } = new GridLevelTree();
+        public event KeyEventHandler ProcessGridKey;
+        public void BeginInit() { }
+        public void EndInit() { }
+        public class ViewList : List<BaseView> { public void AddRange(BaseView[] views) { base.AddRange(views); } }
+        public class RepositoryItemList : List<DevExpress.XtraEditors.Repository.RepositoryItem> { public void AddRange(DevExpress.XtraEditors.Repository.RepositoryItem[] items) { base.AddRange(items); } }
 
         public BaseView MainView
         {
@@ -44,6 +59,7 @@ namespace DevExpress.XtraGrid
                 if (value == null) return;
                 value.GridControl = this;
                 if (!Views.Contains(value)) Views.Insert(0, value);
+                value.OnDataSourceChanged();
                 RefreshView();
             }
         }
@@ -59,6 +75,7 @@ namespace DevExpress.XtraGrid
                 dataSource = value;
                 var view = MainView as ColumnView;
                 if (view != null && view.Columns.Count == 0 && value != null) view.PopulateColumns(value);
+                if (mainView != null) mainView.OnDataSourceChanged();
                 RefreshView();
             }
         }
@@ -77,7 +94,7 @@ namespace DevExpress.XtraGrid
         }
         internal void ClearSelection() { Invalidate(); }
         public void RefreshDataSource() { RefreshView(); }
-        public void ForceInitialize() { RefreshView(); }
+        public void ForceInitialize() { if (mainView != null) mainView.OnDataSourceChanged(); RefreshView(); }
         public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
         public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
 
@@ -146,10 +163,18 @@ namespace DevExpress.XtraGrid
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
         protected override void OnKeyDown(KeyEventArgs e)
         {
+            ProcessGridKey?.Invoke(this, e);
+            if (e.Handled) return;
             base.OnKeyDown(e);
             if (View == null) return;
             if (e.KeyCode == Keys.Down) View.MoveBy(1);
             else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
+        }
+
+        protected override void OnDoubleClick(EventArgs e)
+        {
+            base.OnDoubleClick(e);
+            if (mainView != null) mainView.RaiseDoubleClick(e);
         }
 
         // Editing: a text box over the cell; its text is written back when the editor closes.

@@ -9,13 +9,15 @@ namespace DevExpress.Utils.Menu
         public DXMenuItem(string caption) { Caption = caption; }
         public DXMenuItem(string caption, EventHandler click) : this(caption) { if (click != null) Click += click; }
 
-        public string Caption { get; set; }
+        public string Caption { get; set; } = "";
         public object Tag { get; set; }
         public bool Visible { get; set; } = true;
         public bool Enabled { get; set; } = true;
+        public bool BeginGroup { get; set; }
         public event EventHandler Click;
 
         public void OnClick() { Click?.Invoke(this, EventArgs.Empty); }
+        /// <summary>Raises Click.</summary>
         public void GenerateClickEvent() { OnClick(); }
     }
 }

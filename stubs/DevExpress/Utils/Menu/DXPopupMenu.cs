@@ -14,6 +14,7 @@ namespace DevExpress.Utils.Menu
             {
                 if (!item.Visible) continue;
                 var it = item;
+                if (item.BeginGroup && strip.Items.Count > 0) strip.Items.Add(new ToolStripSeparator());
                 var mi = new ToolStripMenuItem(item.Caption) { Enabled = item.Enabled };
                 mi.Click += (s, e) => it.OnClick();
                 strip.Items.Add(mi);

@@ -3,15 +3,16 @@ using System.Collections.Generic;
 
 namespace DevExpress.XtraBars.Ribbon
 {
-    public class RibbonBarItems : List<BarItem>
+    public class RibbonBarItems : BarItems
     {
         private readonly RibbonControl _ribbon;
+        public RibbonBarItems() { }
         internal RibbonBarItems(RibbonControl ribbon) { _ribbon = ribbon; }
-        public new void Add(BarItem item)
+        protected override void InsertItem(int index, BarItem item)
         {
-            base.Add(item);
-            if (item != _ribbon.ExpandCollapseItem) _ribbon.ShowItem(item);
+            base.InsertItem(index, item);
+            if (_ribbon != null && item != _ribbon.ExpandCollapseItem) _ribbon.ShowItem(item);
         }
-        public new void AddRange(IEnumerable<BarItem> items) { foreach (var i in items) Add(i); }
+        public void AddRange(IEnumerable<BarItem> items) { foreach (var i in items) Add(i); }
     }
 }

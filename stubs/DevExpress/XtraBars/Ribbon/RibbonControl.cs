@@ -12,6 +12,7 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControl()
         {
             _items = new RibbonBarItems(this);
+            Manager = new RibbonBarManager(this);
             Dock = DockStyle.Top;
         }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
@@ -20,6 +21,8 @@ namespace DevExpress.XtraBars.Ribbon
         public BarItem ExpandCollapseItem { get; } = new BarButtonItem();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public new RibbonBarItems Items => _items;
+        /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>
+        public RibbonBarManager Manager { get; }
         public int MaxItemId { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();

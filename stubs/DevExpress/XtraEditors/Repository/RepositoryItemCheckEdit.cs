@@ -13,5 +13,12 @@ namespace DevExpress.XtraEditors.Repository
         public CheckBoxOptions CheckBoxOptions { get; } = new CheckBoxOptions();
         /// <summary>Check edits of one parent with the same index (0 or more) act as radio buttons.</summary>
         public int RadioGroupIndex { get; set; } = -1;
+        public DevExpress.Utils.HorzAlignment ContentAlignment { get; set; }
+        public DevExpress.Utils.HorzAlignment GlyphAlignment { get; set; }
+        public DevExpress.Utils.VertAlignment GlyphVerticalAlignment { get; set; }
+        public bool FullFocusRect { get; set; }
+        public DevExpress.XtraEditors.Controls.CheckStyles CheckStyle { get; set; }
+        public System.Drawing.Image PictureChecked { get; set; }
+        public System.Drawing.Image PictureUnchecked { get; set; }
     }
 }

@@ -1,16 +1,34 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemTextEdit.
+using System;
+using System.ComponentModel;
 using System.Windows.Forms;
+using DevExpress.Utils;
 
 namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemTextEdit : RepositoryItem
     {
         private int _maxLength;
+        public RepositoryItemTextEdit() { AdvancedModeOptions = new DevExpress.XtraEditors.TextEditAdvancedModeOptions(this); }
+        public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>
         public int MaxLength
         {
             get => _maxLength;
-            set { _maxLength = value; if (OwnerEdit is TextBox t) t.MaxLength = value > 0 ? value : 32767; }
+            set { _maxLength = value; if (base.OwnerEdit is TextBox t) t.MaxLength = value > 0 ? value : 32767; }
         }
+        public char PasswordChar { get; set; }
+        public bool AllowNullInput { get; set; } = true;
+        public virtual bool UseSystemPasswordChar { get; set; }
+        public string NullText { get; set; } = "";
+        public string NullValuePrompt { get; set; } = "";
+        public DefaultBoolean UseAdvancedMode { get; set; } = DefaultBoolean.Default;
+        public DevExpress.XtraEditors.TextEditAdvancedModeOptions AdvancedModeOptions { get; }
+        /// <summary>The mask settings the designer stores (Set/Get by name); 012's MaskSettings type needs the vendor's mask framework.</summary>
+        public DevExpress.XtraEditors.Mask.MaskSettingsValues MaskSettings { get; } = new DevExpress.XtraEditors.Mask.MaskSettingsValues();
+        /// <summary>The editor this item belongs to (null for a standalone item).</summary>
+        public new DevExpress.XtraEditors.TextEdit OwnerEdit { get => base.OwnerEdit as DevExpress.XtraEditors.TextEdit; internal set => base.OwnerEdit = value; }
+        public event EventHandler PropertiesChanged;
+        protected internal void OnPropertiesChangedInternal() { PropertiesChanged?.Invoke(this, EventArgs.Empty); }
     }
 }

@@ -1,4 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Columns.GridColumn.
+using System;
+using System.Drawing;
+using System.Windows.Forms;
 using DevExpress.Data;
 using DevExpress.Utils;
 using DevExpress.XtraGrid.Views.Base;
@@ -66,6 +69,17 @@ namespace DevExpress.XtraGrid.Columns
         public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
         public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
         public DevExpress.XtraEditors.Repository.RepositoryItem ColumnEdit { get; set; }
+
+        /// <summary>Width that fits the caption and the longest cell text.</summary>
+        public int GetBestWidth()
+        {
+            Font f = Control.DefaultFont;
+            int w = TextRenderer.MeasureText(GetCaption(), f).Width;
+            var grid = View as DevExpress.XtraGrid.Views.Grid.GridView;
+            if (grid != null)
+                for (int i = 0; i < grid.RowCount; i++) w = Math.Max(w, TextRenderer.MeasureText(grid.GetRowCellDisplayText(i, this), f).Width);
+            return w + 12;
+        }
 
         void Changed() { if (View != null) View.LayoutChanged(); }
     }

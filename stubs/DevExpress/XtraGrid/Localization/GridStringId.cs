@@ -6,6 +6,9 @@ namespace DevExpress.XtraGrid.Localization
     {
         MenuColumnSortAscending = 30,
         MenuColumnSortDescending = 31,
-        MenuColumnClearSorting = 32
+        MenuColumnClearSorting = 32,
+        MenuColumnGroup, MenuColumnUnGroup, MenuColumnColumnCustomization, MenuColumnBestFit, MenuColumnFilterEditor,
+        MenuColumnFindFilterShow, MenuColumnFindFilterHide, MenuColumnAutoFilterRowShow, MenuColumnAutoFilterRowHide,
+        MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn
     }
 }

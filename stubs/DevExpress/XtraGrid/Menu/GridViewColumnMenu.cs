@@ -10,6 +10,7 @@ namespace DevExpress.XtraGrid.Menu
     /// <summary>The column header menu: sort ascending, descending, clear sorting.</summary>
     public class GridViewColumnMenu : GridViewMenu
     {
+        public GridViewColumnMenu(GridView view) : this(view, null) { }
         public GridViewColumnMenu(GridView view, GridColumn column) : base(view)
         {
             Column = column;

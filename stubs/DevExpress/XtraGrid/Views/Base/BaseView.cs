@@ -1,4 +1,6 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.BaseView.
+using System;
+using System.ComponentModel;
 using System.IO;
 using System.Xml.Linq;
 using DevExpress.Utils;
@@ -6,12 +8,20 @@ using DevExpress.Utils;
 namespace DevExpress.XtraGrid.Views.Base
 {
     /// <summary>A view of a GridControl; its layout is saved and restored as XML.</summary>
-    public class BaseView : System.ComponentModel.Component
+    public class BaseView : Component, ISupportInitialize
     {
         int lockUpdate;
 
         public GridControl GridControl { get; set; }
         public string Name { get; set; } = "";
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public event EventHandler DoubleClick;
+        protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
+        /// <summary>Called by the grid when its data source or view changes.</summary>
+        protected internal virtual void OnDataSourceChanged() { }
+        public void BeginInit() { }
+        public void EndInit() { }
+        public bool Focus() { return GridControl != null && GridControl.Focus(); }
 
         public virtual void BeginUpdate() { lockUpdate++; }
         public virtual void EndUpdate() { if (lockUpdate > 0) lockUpdate--; LayoutChanged(); }

@@ -5,6 +5,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool AllowSort { get; set; } = true;
         public bool AllowFilter { get; set; } = true;
+        public bool AllowGroup { get; set; } = true;
         public bool AllowColumnMoving { get; set; } = true;
         public bool AllowQuickHideColumns { get; set; } = true;
     }

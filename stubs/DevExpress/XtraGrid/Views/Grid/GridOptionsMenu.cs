@@ -4,5 +4,6 @@ namespace DevExpress.XtraGrid.Views.Grid
     public class GridOptionsMenu
     {
         public bool EnableColumnMenu { get; set; } = true;
+        public bool EnableGroupPanelMenu { get; set; } = true;
     }
 }

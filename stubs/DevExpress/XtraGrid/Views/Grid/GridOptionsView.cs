@@ -5,6 +5,10 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool ShowGroupPanel { get; set; } = true;
         public bool ShowAutoFilterRow { get; set; }
+        public bool ShowFooter { get; set; }
+        public bool ShowPreview { get; set; }
         public bool ColumnAutoWidth { get; set; } = true;
+        public GroupFooterShowMode GroupFooterShowMode { get; set; }
+        public bool UseParentAutoScaleFactor { get; set; }
     }
 }

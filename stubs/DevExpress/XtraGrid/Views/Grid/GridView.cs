@@ -1,4 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridView.
+using System;
+using System.Collections.Generic;
+using System.Drawing;
 using System.Linq;
 using System.Xml.Linq;
 using DevExpress.XtraGrid.Columns;
@@ -9,30 +12,81 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridView : ColumnView
     {
+        readonly SortedSet<int> selected = new SortedSet<int>();
+        string findFilterText = "";
+
         public GridView() { }
         public GridView(GridControl grid) { if (grid != null) grid.MainView = this; }
 
+        public GridViewAppearances Appearance { get; } = new GridViewAppearances();
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
         public GridOptionsCustomization OptionsCustomization { get; } = new GridOptionsCustomization();
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
+        public GridOptionsFind OptionsFind { get; } = new GridOptionsFind();
+        public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
+        public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
         public GridGroupSummaryItemCollection GroupSummary { get; } = new GridGroupSummaryItemCollection();
+        public DrawFocusRectStyle FocusRectStyle { get; set; }
+        public int FooterPanelHeight { get; set; }
+        public int HorzScrollStep { get; set; }
+        public string PreviewFieldName { get; set; } = "";
         public bool IsFindPanelVisible { get; private set; }
         public void ShowFindPanel() { IsFindPanelVisible = true; }
         public void HideFindPanel() { IsFindPanelVisible = false; }
+        /// <summary>The find panel's text; kept, the rows are not filtered by it.</summary>
+        public string FindFilterText { get { return findFilterText; } }
+        public void ApplyFindFilter(string text) { findFilterText = text ?? ""; LayoutChanged(); }
 
         public void ClearGrouping() { BeginUpdate(); foreach (var c in Columns) c.GroupIndex = -1; EndUpdate(); }
         public void BestFitColumns() { BestFitColumns(false); }
         public void BestFitColumns(bool fast) { BeginUpdate(); foreach (var c in Columns) c.BestFit(); EndUpdate(); }
 
+        /// <summary>The cell's value as its column's display format shows it ("" for Nothing/DBNull).</summary>
+        public string GetRowCellDisplayText(int rowHandle, GridColumn column)
+        {
+            object v = GetRowCellValue(rowHandle, column);
+            return v == null || v is DBNull ? "" : column.DisplayFormat.GetDisplayText(v);
+        }
+        /// <summary>The first row from startRowHandle whose display text in the column equals text, or InvalidRowHandle.</summary>
+        public int LocateByDisplayText(int startRowHandle, GridColumn column, string text)
+        {
+            for (int i = Math.Max(0, startRowHandle); i < RowCount; i++)
+                if (GetRowCellDisplayText(i, column) == text) return i;
+            return GridControl.InvalidRowHandle;
+        }
+
+        // Selection: without multi-select the focused row is the selection.
+        /// <summary>The selected rows; without multi-select the focused row.</summary>
+        public int[] GetSelectedRows()
+        {
+            if (!OptionsSelection.MultiSelect) return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0];
+            return selected.Where(IsValidRowHandle).ToArray();
+        }
+        public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
+        public void SelectRow(int rowHandle)
+        {
+            if (!IsValidRowHandle(rowHandle)) return;
+            if (OptionsSelection.MultiSelect) { selected.Add(rowHandle); LayoutChanged(); } else FocusedRowHandle = rowHandle;
+        }
+        public void UnselectRow(int rowHandle) { selected.Remove(rowHandle); LayoutChanged(); }
+        public new void ClearSelection() { selected.Clear(); base.ClearSelection(); }
+        public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
+        public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
+        public void MovePrev() { MoveBy(-1); }
+        public void MoveNext() { MoveBy(1); }
+        /// <summary>Hit testing is not done; a point hits no row.</summary>
+        public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
+
         public event PopupMenuShowingEventHandler PopupMenuShowing;
+        protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
         internal GridViewMenu RaiseColumnMenu(GridColumn column)
         {
             if (!OptionsMenu.EnableColumnMenu) return null;
             var e = new PopupMenuShowingEventArgs(new GridViewColumnMenu(this, column));
-            if (PopupMenuShowing != null) PopupMenuShowing(this, e);
+            RaisePopupMenuShowing(e);
             return e.Allow ? e.Menu : null;
         }
 

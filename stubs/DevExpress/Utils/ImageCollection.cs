@@ -1,0 +1,22 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.ImageCollection.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils
+{
+    public class ImageCollection : Component
+    {
+        public ImageCollection() { }
+        public ImageCollection(IContainer container) { container?.Add(this); }
+        public Size ImageSize { get; set; } = new Size(16, 16);
+        public ImageCollectionImages Images { get; } = new ImageCollectionImages();
+        /// <summary>Loads the images of a stored image strip.</summary>
+        public ImageCollectionStreamer ImageStream
+        {
+            get { return new ImageCollectionStreamer(Images.ToArray()); }
+            set { Images.Clear(); if (value != null) Images.AddRange(value.Images); }
+        }
+    }
+}

@@ -1,0 +1,16 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonBarManager.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class RibbonBarManager
+    {
+        public RibbonBarManager(RibbonControl ribbon) { Ribbon = ribbon; }
+        public RibbonControl Ribbon { get; }
+        /// <summary>Every bar item of the ribbon (the ribbon's Items).</summary>
+        public RibbonBarItems Items { get { return Ribbon.Items; } }
+    }
+}

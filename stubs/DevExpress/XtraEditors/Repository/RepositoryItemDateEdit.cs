@@ -1,0 +1,25 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemDateEdit.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemDateEdit : RepositoryItemPopupBase
+    {
+        public DateTime MinValue { get; set; } = DateTime.MinValue;
+        public DateTime MaxValue { get; set; } = DateTime.MaxValue;
+        public DateTime MinDate { get { return MinValue; } set { MinValue = value; } }
+        public DateTime MaxDate { get { return MaxValue; } set { MaxValue = value; } }
+        public bool ShowWeekNumbers { get; set; }
+        public DevExpress.Utils.DefaultBoolean CalendarTimeEditing { get; set; }
+        public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
+        public CalendarView CalendarView { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHeader { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHeaderHighlight { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDropDownHighlight { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceWeekNumber { get; } = new DevExpress.Utils.AppearanceObject();
+    }
+}
