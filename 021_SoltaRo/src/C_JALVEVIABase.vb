@@ -625,7 +625,7 @@ Public MustInherit Class C_JALVEVIABase
 
     Public Sub SaveJalveviaMAILFile(ByVal JalveviaMailD As Integer, ByVal emlFilePath As String)
         ' A missing file is ignored without setting an error.
-        If Not IO.File.Exists(emlFilePath) Then
+        If Not System.IO.File.Exists(emlFilePath) Then
             Return
         End If
         Try
@@ -935,8 +935,8 @@ Public MustInherit Class C_JALVEVIABase
                         ' in TemplateDir, so a path saved on another machine still resolves
                         ' locally.
                         Dim fiTemp As New FileInfo(.Rows(0).Item("TEMPLATE_PATH").ToString)
-                        If IO.File.Exists(IO.Path.Combine(TemplateDir, fiTemp.Name)) Then
-                            strTemplate = IO.Path.Combine(TemplateDir, fiTemp.Name)
+                        If System.IO.File.Exists(System.IO.Path.Combine(TemplateDir, fiTemp.Name)) Then
+                            strTemplate = System.IO.Path.Combine(TemplateDir, fiTemp.Name)
                         Else
                             strTemplate = ""
                         End If
@@ -950,8 +950,8 @@ Public MustInherit Class C_JALVEVIABase
                 strTemplate = C_LogistikDLL.OptionenGetText("PFAD_" & optionText & "_VORLAGEN")
                 If strTemplate <> "" Then
                     Dim fiTemp As New FileInfo(strTemplate)
-                    If IO.File.Exists(IO.Path.Combine(TemplateDir, fiTemp.Name)) Then
-                        strTemplate = IO.Path.Combine(TemplateDir, fiTemp.Name)
+                    If System.IO.File.Exists(System.IO.Path.Combine(TemplateDir, fiTemp.Name)) Then
+                        strTemplate = System.IO.Path.Combine(TemplateDir, fiTemp.Name)
                     Else
                         strTemplate = ""
                     End If

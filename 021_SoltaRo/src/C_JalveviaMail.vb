@@ -80,14 +80,14 @@ Public Class C_JalveviaMail
             .SmtpNotifyEmail = dr("USE_DELIVERY_NOTIFICATION"),
             .SmtpDomain = dr("DOMAIN").ToString(),
             .SendMailProtocol = dr("SEND_PROTOCOL"),
-            .SendAuthType = If(CBool(dr("SEND_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth2TokenType, C_MailConfigaration.AuthType.StandardBasic),
+            .SendAuthType = If(CBool(dr("SEND_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth2, C_MailConfigaration.AuthType.Basic),
             .InboxHost = dr("INBOX_HOST").ToString(),
             .InboxPort = dr("INBOX_PORT").ToString(),
             .InboxUserName = dr("INBOX_USERNAME").ToString(),
             .InboxPassword = DecryptPassword(dr("INBOX_PASSWORD").ToString()),
             .InboxSSL = dr("INBOX_USE_SSL"),
             .InboxMailProtocol = dr("INBOX_PROTOCOL"),
-            .InboxAuthType = If(CBool(dr("INBOX_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth2TokenType, C_MailConfigaration.AuthType.StandardBasic),
+            .InboxAuthType = If(CBool(dr("INBOX_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth2, C_MailConfigaration.AuthType.Basic),
             .AplicationClientId = dr("OAUTH_CLIENT_ID").ToString(),
             .AplicationTenantId = dr("OAUTH_TENANT_ID").ToString(),
             .AplicationSecret = DecryptPassword(dr("OAUTH_CLIENT_SECRET").ToString()),
@@ -153,8 +153,8 @@ Public Class C_JalveviaMail
                 If Not USE_SYSTEM_SETTINGS Then
                     msgVal = "EINST_EMAIL Eintrag 'PASSWORD' ist nicht vorhanden oder ungültig." & vbNewLine & msgVal
                 End If
-            ElseIf rSmtpConfig.SendAuthType = C_MailConfigaration.AuthType.OAuth2TokenType Or
-                   rSmtpConfig.InboxAuthType = C_MailConfigaration.AuthType.OAuth2TokenType Then
+            ElseIf rSmtpConfig.SendAuthType = C_MailConfigaration.AuthType.OAuth2 Or
+                   rSmtpConfig.InboxAuthType = C_MailConfigaration.AuthType.OAuth2 Then
                 If rSmtpConfig.AplicationClientId = "" Then
                     msgVal = "Client-Id ist nicht vorhanden." & vbNewLine & msgVal
                 ElseIf rSmtpConfig.AplicationTenantId = "" Then

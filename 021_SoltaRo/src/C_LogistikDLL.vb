@@ -153,6 +153,14 @@ Public Class C_LogistikDLL
 
     End Function
 
+    ''' <summary>Writes a logistics error to the event log (the source names the job); a failing log is ignored.</summary>
+    Friend Shared Sub ErrorWrite(strMessage As String, strSource As String)
+        Try
+            c_eventLog.LogError(strSource & ": " & strMessage)
+        Catch
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Runs from each of the three setters, so InitReportSettings may run while the connection
     ''' string is still "" if the IDs are set first.

@@ -74,7 +74,7 @@ Friend Class C_Data
     ''' Always runs as plain text, unlike Table, whose two-argument overload runs a stored
     ''' procedure.
     ''' </summary>
-    Public Shared Sub ExecuteSQL(actionSQL As String, parameter As Microsoft.Data.SqlClient.SqlParameter())
+    Public Shared Sub ExecuteSQL(actionSQL As String, ParamArray parameter As Microsoft.Data.SqlClient.SqlParameter())
         Using con As New SqlConnection(C_LogistikDLL.GetConnectionString)
 
             Dim cmd As New SqlCommand(actionSQL, con)

@@ -12,6 +12,7 @@ Namespace CommExtensions
         ''' Nothing and the empty string both give NULL. Quotes are doubled and the N prefix keeps
         ''' Unicode, e.g. O'Brien gives N'O''Brien'.
         ''' </summary>
+        <Extension()>
         Public Function ToSQL(strField As String) As String
             If strField Is Nothing Then
                 Return "NULL"
@@ -33,6 +34,7 @@ Namespace CommExtensions
         ''' setting. Seconds are the finest unit written, so milliseconds are dropped, e.g. 5 Mar
         ''' 2024 09:07:03 gives '5.3.2024 09:07:03'.
         ''' </summary>
+        <Extension()>
         Public Function ToSQL(ByVal dateField As DateTime) As String
             Return String.Format("CONVERT(datetime, '{0}.{1}.{2} {3}:{4}:{5}', 104)", _
                dateField.Day, dateField.Month, dateField.Year, Right("00" & dateField.Hour, 2), Right("00" & dateField.Minute, 2), Right("00" & dateField.Second, 2))
@@ -99,6 +101,7 @@ Namespace CommExtensions
                 Return ToSQL(intField.Value)
             End If
         End Function
+        <Extension()>
         Public Function ToSQL(decField As Decimal) As String
             ' ToString follows the current culture, so a decimal comma is turned into the point
             ' SQL expects, e.g. 12,5 gives 12.5.

@@ -61,6 +61,7 @@ namespace DevExpress.XtraReports.UI
         }
         public void ExportToPdf(string path) { Export(path); }
         public void ExportToPdf(System.IO.Stream stream) { Export(stream); }
+        public void ExportToPdf(string path, DevExpress.XtraPrinting.PdfExportOptions options) { Export(path); }
         public void ExportToDocx(string path) { Export(path); }
         public void ExportToDocx(System.IO.Stream stream) { Export(stream); }
         public void ExportToText(string path) { Export(path); }
