@@ -3,7 +3,7 @@ Imports CalbeTra.CommExtensions
 Imports SoltaRo.DALLogistik
 Imports SoltaRo.Models.EUDR
 Imports SoltaRo.Models.EUDR.API_OLD
-Imports SoltaRo.Models.EUDR.WCF_OLD
+Imports SoltaRo.Models.EUDR.WCF
 Imports SoltaRo.Models.UNI
 
 ''' <summary>

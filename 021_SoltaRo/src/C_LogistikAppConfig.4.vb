@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 Imports Newtonsoft.Json
 Imports SoltaRo.C_MARKT
-Imports System.Data.SqlClient
+Imports Microsoft.Data.SqlClient
 Imports ObtaTro
 Imports Google.Apis.Auth.OAuth2
 Imports CalbeTra

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports System.Xml.XPath
 Imports SoltaRo.C_WorkHistory.C_WorkItem
-Imports System.Data.SqlClient
+Imports Microsoft.Data.SqlClient
 Imports MimeKit
 Imports Google.Api.Gax
 Imports GalleZa
