@@ -1,3 +1,5 @@
+' Written for the build: the operator, address and communication types that DueDiligenceStatementBaseTypeDto,
+' StatementInfoTypeDto and C_EudrServiceOld use (the repo held no copy), with the members they set.
 Namespace Models.EUDR.WCF
 
     Public Class EconomicOperatorIdentificationTypeDto
