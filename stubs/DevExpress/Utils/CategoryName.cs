@@ -9,5 +9,6 @@ namespace DevExpress.Utils
         public const string Behavior = "Behavior";
         public const string Data = "Data";
         public const string Layout = "Layout";
+        public const string Format = "Format";
     }
 }

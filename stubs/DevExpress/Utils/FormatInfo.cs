@@ -10,6 +10,7 @@ namespace DevExpress.Utils
     {
         public FormatType FormatType { get; set; }
         public string FormatString { get; set; } = "";
+        public void Assign(FormatInfo info) { if (info == null) return; FormatType = info.FormatType; FormatString = info.FormatString; }
         /// <summary>Formats a value with FormatString.</summary>
         public string GetDisplayText(object val)
         {

@@ -7,29 +7,15 @@ using DevExpress.XtraEditors.DXErrorProvider;
 using System.Linq;
 using DevExpress.XtraEditors.Repository;
 using System.Collections.Generic;
-using DevExpress.Utils.MVVM;
-using DevExpress.Utils.Filtering.Internal;
 namespace DevExpress.XtraEditors.Controls {
     using DevExpress.Utils;
-    using DevExpress.Utils.Internal;
-    using DevExpress.Utils.Extensions;
-    using DevExpress.Utils.Serializing;
     using DevExpress.XtraEditors.Repository;
-    using DevExpress.XtraEditors.ViewInfo;
-    using DevExpress.Utils.Drawing;
     using DevExpress.Data;
     using System.Resources;
-    using DevExpress.Utils.Design;
-    using DevExpress.Utils.Controls;
     using DevExpress.Skins;
     using DevExpress.LookAndFeel;
     using System.ComponentModel;
     using System.ComponentModel.Design;
-    using DevExpress.Accessibility;
-    using DevExpress.Utils.Paint;
-    using DevExpress.Utils.Text;
-    using DevExpress.XtraEditors.Drawing;
-    using DevExpress.XtraEditors.Filtering;
 
 
 #region LookUpColumnInfo
@@ -37,7 +23,6 @@ namespace DevExpress.XtraEditors.Controls {
     /// Column description for lookup drop-downs. Every property setter raises Changed only when the
     /// value actually differs, so the owning collection is notified once per real edit.
     /// </summary>
-    [TypeConverter(typeof(LookUpColumnInfoTypeConverter))]
     public class LookUpColumnInfo {
         private int fWidth, fMaxWidth;
         protected DevExpress.Utils.FormatInfo fFormat;
@@ -78,7 +63,6 @@ namespace DevExpress.XtraEditors.Controls {
         /// the whole process. For example, the third parameterless column created gets the
         /// localized default name followed by 3.
         /// </summary>
-        [LookUpColumnInfoPreferredConstructor]
         public LookUpColumnInfo()
             : this(string.Format("{0}{1}", Localizer.Active.GetLocalizedString(StringId.LookUpColumnDefaultName), ++generatorIndex)) { }
         public LookUpColumnInfo(string fieldName)
@@ -89,7 +73,6 @@ namespace DevExpress.XtraEditors.Controls {
         [EditorBrowsable(EditorBrowsableState.Never)]
         public LookUpColumnInfo(string fieldName, int width, string caption)
             : this(fieldName, caption, width) { }
-        [LookUpColumnInfoPreferredConstructor]
         public LookUpColumnInfo(string fieldName, string caption)
             : this(fieldName, caption, 20) { }
         public LookUpColumnInfo(string fieldName, string caption, int width)
@@ -99,7 +82,6 @@ namespace DevExpress.XtraEditors.Controls {
         public LookUpColumnInfo(string fieldName, string caption, int width, FormatType formatType, string formatString, bool visible, HorzAlignment alignment, ColumnSortOrder sortOrder)
             : this(fieldName, caption, width, formatType, formatString, visible, alignment, sortOrder, DefaultBoolean.Default) { }
         private DefaultBoolean allowSort = DefaultBoolean.Default;
-        [LookUpColumnInfoPreferredConstructor]
         public LookUpColumnInfo(string fieldName, string caption, int width, FormatType formatType, string formatString, bool visible, HorzAlignment alignment, ColumnSortOrder sortOrder, DefaultBoolean allowSort) {
             this.fFormat = new DevExpress.Utils.FormatInfo();
             this.fFormat.FormatType = formatType;
@@ -444,6 +426,7 @@ namespace DevExpress.XtraEditors.Controls {
         }
     }
 #endregion
+#if DEVEXPRESS_INTERNALS // ShowAllElement, BlanksElement, ComboBoxItemCollection: the vendor's checked list and filtering internals
     /// <summary>
     /// Value of the "select all" item in a checked list. Items are recognized by this value type
     /// rather than by caption.
@@ -585,7 +568,9 @@ namespace DevExpress.XtraEditors.Controls {
             return blanksItem.CheckState == CheckState.Checked;
         }
     }
+#endif
 }
+#if DEVEXPRESS_INTERNALS
 namespace DevExpress.XtraEditors.Controls {
     using DevExpress.XtraEditors.Internal;
     using DevExpress.XtraEditors.Controls.Internal;
@@ -854,3 +839,4 @@ namespace DevExpress.XtraEditors.Controls {
         }
     }
 }
+#endif

@@ -1,11 +1,7 @@
 #nullable disable
-using DevExpress.Utils.Design;
-using LookUpInfo = DevExpress.XtraEditors.Repository.LookUpInfo;
 using ColumnSortOrder = DevExpress.Data.ColumnSortOrder;
-using DevExpress.Utils.Serializing;
 
 namespace DevExpress.XtraEditors.Controls {
-    using Utils.Serializing.Helpers;
     #region LookUpColumnPopupSaveInfo
     /// <summary>
     /// Keeps one column's width, maximum width and sort order. The constructor is internal, so only

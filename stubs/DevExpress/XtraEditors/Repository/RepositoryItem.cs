@@ -15,6 +15,9 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.FormatInfo DisplayFormat { get; } = new DevExpress.Utils.FormatInfo();
         public DevExpress.Utils.FormatInfo EditFormat { get; } = new DevExpress.Utils.FormatInfo();
         public bool AutoHeight { get; set; } = true;
+        public string Name { get; set; } = "";
+        public bool AllowFocused { get; set; } = true;
+        public bool AllowMouseWheel { get; set; } = true;
         /// <summary>The editor these settings belong to, or Nothing for a stand-alone item.</summary>
         protected internal System.Windows.Forms.Control OwnerEdit { get; internal set; }
         public virtual bool ReadOnly { get; set; }

@@ -5,6 +5,8 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemTextEdit : RepositoryItem
     {
+        public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
+        public string NullText { get; set; } = "";
         private int _maxLength;
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>
         public int MaxLength

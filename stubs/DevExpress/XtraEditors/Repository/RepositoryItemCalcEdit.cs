@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit.
+namespace DevExpress.XtraEditors.Repository
+{
+    /// <summary>Settings of a number editor; the calculator drop-down is not rebuilt.</summary>
+    public class RepositoryItemCalcEdit : RepositoryItemPopupBase
+    {
+    }
+}

@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemPopupBase.
+using System;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    /// <summary>Settings of an editor with a drop-down; a new item has one drop-down button.</summary>
+    public class RepositoryItemPopupBase : RepositoryItemButtonEdit
+    {
+        public RepositoryItemPopupBase() { Buttons.Add(new DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)); }
+        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
+    }
+}
