@@ -2,7 +2,7 @@
 namespace DevExpress.LookAndFeel
 {
     /// <summary>Look and feel settings of a control; skins are not drawn by the stand-in.</summary>
-    public class UserLookAndFeel
+    public class UserLookAndFeel : DevExpress.Skins.ISkinProvider
     {
         public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
         public string SkinName { get; set; } = "";

@@ -6,5 +6,7 @@ namespace DevExpress.Skins
     public static class CommonSkins
     {
         public const string SkinButton = "Button";
+        /// <summary>The stand-in draws no skins: there is no skin (null).</summary>
+        public static Skin GetSkin(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel) { return null; }
     }
 }

@@ -10,6 +10,7 @@ namespace DevExpress.Skins
     {
         readonly System.Collections.Generic.Dictionary<string, SkinElement> elements = new System.Collections.Generic.Dictionary<string, SkinElement>();
         public string Name { get; set; } = "";
+        public SkinColors Colors { get; } = new SkinColors();
         /// <summary>The element of this name (made on first use).</summary>
         public SkinElement this[string name]
         {

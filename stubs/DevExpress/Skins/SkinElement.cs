@@ -10,6 +10,7 @@ namespace DevExpress.Skins
     {
         public SkinElement(string name) { ElementName = name; }
         public string ElementName { get; }
+        public SkinColor Color { get; } = new SkinColor();
         public System.Collections.Hashtable Properties { get; } = new System.Collections.Hashtable();
     }
 }

@@ -7,7 +7,7 @@ using DevExpress.XtraEditors.Repository;
 
 namespace DevExpress.XtraEditors
 {
-    public class TextEdit : TextBox
+    public class TextEdit : BaseEdit
     {
         private readonly RepositoryItemTextEdit _properties = new RepositoryItemTextEdit();
         public TextEdit() { _properties.OwnerEdit = this; }

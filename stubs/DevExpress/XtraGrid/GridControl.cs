@@ -113,7 +113,7 @@ namespace DevExpress.XtraGrid
                 foreach (var c in cols)
                 {
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
-                    string text = c.DisplayFormat.GetDisplayText(view.GetRowCellValue(row, c));
+                    string text = view.GetRowCellDisplayText(row, c);
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
                     TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : ForeColor, flags);

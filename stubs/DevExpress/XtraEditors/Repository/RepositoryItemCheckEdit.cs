@@ -7,6 +7,9 @@ namespace DevExpress.XtraEditors.Repository
     {
         private string _caption = "";
         public bool AutoWidth { get; set; }
+        /// <summary>The values that stand for checked and unchecked in the edit value.</summary>
+        public object ValueChecked { get; set; } = true;
+        public object ValueUnchecked { get; set; } = false;
         /// <summary>The check box's text.</summary>
         public string Caption { get => _caption; set { _caption = value ?? ""; if (OwnerEdit != null) OwnerEdit.Text = _caption; } }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]

@@ -19,6 +19,9 @@ namespace DevExpress.XtraEditors.Repository
         public object DataSource { get; set; }
         public string ValueMember { get; set; }
         public string DisplayMember { get; set; }
+        public string NullText { get; set; } = "";
+        public DevExpress.Utils.DefaultBoolean AllowNullInput { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
 
         static object Member(object row, string name)
         {

@@ -71,6 +71,15 @@ namespace DevExpress.XtraGrid.Views.Base
             var pd = TypeDescriptor.GetProperties(row).Find(fieldName, true);
             return pd == null ? null : pd.GetValue(row);
         }
+        /// <summary>The cell's text: the column's DisplayFormat, else (when that has no format) its ColumnEdit's display text.</summary>
+        public string GetRowCellDisplayText(int rowHandle, GridColumn column)
+        {
+            if (column == null) return "";
+            var value = GetRowCellValue(rowHandle, column);
+            if (column.ColumnEdit != null && column.DisplayFormat.FormatType == DevExpress.Utils.FormatType.None)
+                return column.ColumnEdit.GetDisplayText(value);
+            return column.DisplayFormat.GetDisplayText(value);
+        }
         /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {

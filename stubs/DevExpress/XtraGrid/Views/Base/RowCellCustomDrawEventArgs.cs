@@ -1,0 +1,18 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs.
+using System;
+using System.Drawing;
+using DevExpress.XtraGrid.Columns;
+
+namespace DevExpress.XtraGrid.Views.Base
+{
+    public class RowCellCustomDrawEventArgs : EventArgs
+    {
+        public RowCellCustomDrawEventArgs(Graphics graphics, object cell, int rowHandle, GridColumn column)
+        { Graphics = graphics; Cell = cell; RowHandle = rowHandle; Column = column; }
+        public Graphics Graphics { get; }
+        public object Cell { get; }
+        public int RowHandle { get; }
+        public GridColumn Column { get; }
+        public bool Handled { get; set; }
+    }
+}

@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo.
+using DevExpress.XtraEditors.ViewInfo;
+using DevExpress.XtraGrid.Columns;
+
+namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
+{
+    public class GridCellInfo
+    {
+        public GridCellInfo(GridColumn column, int rowHandle) { Column = column; RowHandle = rowHandle; }
+        public GridColumn Column { get; }
+        public int RowHandle { get; }
+        public BaseEditViewInfo ViewInfo { get; } = new BaseEditViewInfo();
+    }
+}
