@@ -116,4 +116,97 @@ Public Class JalviViaTests
             Assert.True(shown.Items(0).Visible)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FormatColNum_OnColumn_ShowsDecimalsOfTheMask()
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            Dim ri = C_GridDX.FormatColNum("#,##0.000")
+            gv.Columns("MENGE").ColumnEdit = ri
+            Assert.Equal("#,##0.000;", ri.Mask.EditMask)
+            Assert.Equal("n3", ri.DisplayFormat.FormatString)
+            Assert.Empty(ri.Buttons)
+            Assert.Equal(12.5D.ToString("n3"), gv.GetRowCellDisplayText(0, gv.Columns("MENGE")))
+            Assert.Equal("0.00", C_GridDX.FormatColNum("-0.00").Mask.EditMask)
+            Assert.Equal("n8", C_GridDX.FormatColNum("0f").DisplayFormat.FormatString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GvColumnFormat_NumericAndDateRules()
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            Dim col As GridColumn = gv.Columns("MENGE")
+            C_GridDX.gvColumnFormat(col, "#,##0.00")
+            Assert.Equal("n2", col.DisplayFormat.FormatString)
+            Assert.Equal(DevExpress.Utils.HorzAlignment.Far, col.AppearanceHeader.TextOptions.HAlignment)
+            Dim idCol As GridColumn = gv.Columns("ID")
+            C_GridDX.gvColumnFormat(idCol, "0")
+            Assert.Equal("0", idCol.DisplayFormat.FormatString)
+            Dim nameCol As GridColumn = gv.Columns("NAME")
+            C_GridDX.gvColumnFormat(nameCol, "DD.MM.YYYY")
+            Assert.Equal(DevExpress.Utils.FormatType.DateTime, nameCol.DisplayFormat.FormatType)
+            Assert.Equal("d", nameCol.DisplayFormat.FormatString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LookUpColumn_ShowsDisplayOfTheValue()
+        Dim dtLookup As New DataTable
+        dtLookup.Columns.Add("ID_ART", GetType(Integer))
+        dtLookup.Columns.Add("KURZ", GetType(String))
+        dtLookup.Rows.Add(1, "Fi")
+        dtLookup.Rows.Add(2, "Bu")
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            Dim ri = C_GridDX.FormatLookUpEdit(dtLookup)
+            gv.Columns("ID").ColumnEdit = ri
+            Assert.Equal("Bu", gv.GetRowCellDisplayText(1, gv.Columns("ID")))
+            Assert.Equal("KURZ", ri.DisplayMember)
+            Assert.False(ri.Columns(0).Visible)
+            Assert.Equal("Kurz", ri.Columns(1).Caption)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FillLookUpEdit_KeepsKnownValueAndClearsUnknown()
+        Dim dt As New DataTable
+        dt.Columns.Add("ID", GetType(Integer))
+        dt.Columns.Add("SATZART", GetType(String))
+        dt.Columns.Add("LANG", GetType(String))
+        dt.Rows.Add(5, "A", "Art A")
+        dt.Rows.Add(6, "B", "Art B")
+        Using lue As New DevExpress.XtraEditors.LookUpEdit
+            lue.EditValue = "6"
+            C_Fill.LookUpEdit(lue, dt, "LANG")
+            Assert.Equal("6", lue.EditValue)
+            Assert.Equal("LANG", lue.Properties.DisplayMember)
+            Assert.Equal(3, lue.Properties.Columns.Count)
+            Assert.False(lue.Properties.Columns(0).Visible)
+            lue.EditValue = 9
+            C_Fill.LookUpEdit(lue, dt)
+            Assert.Null(lue.EditValue)
+            Assert.Equal("SATZART", lue.Properties.DisplayMember)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnabledGroupBoxDX_LocksEditorsAndClearsTime()
+        Using gc As New DevExpress.XtraEditors.GroupControl
+            Dim te As New DevExpress.XtraEditors.TimeEdit With {.Text = "12:30"}
+            Dim ts As New DevExpress.XtraEditors.ToggleSwitch
+            Dim memo As New DevExpress.XtraEditors.MemoEdit
+            gc.Controls.AddRange({te, ts, memo})
+            C_Layout.EnabledGroupBoxDX(False, gc)
+            Assert.True(te.ReadOnly)
+            Assert.False(te.Properties.AllowFocused)
+            Assert.True(ts.Properties.ReadOnly)
+            Assert.False(memo.Enabled)
+            C_Layout.EnabledGroupBoxDX(True, gc)
+            Assert.False(te.ReadOnly)
+            Assert.True(memo.Enabled)
+            C_Layout.ClearGroupBoxControlsValue(gc)
+            Assert.Equal("", te.Text)
+        End Using
+    End Sub
 End Class
