@@ -8,7 +8,9 @@ namespace DevExpress.Utils
 {
     public class AppearanceObject
     {
-        public Font Font { get; set; }
+        Font font;
+        /// <summary>The font set, else the default font of controls.</summary>
+        public Font Font { get { return font ?? Control.DefaultFont; } set { font = value; } }
         public Color ForeColor { get; set; }
         public Color BackColor { get; set; }
         public Color BackColor2 { get; set; }

@@ -13,6 +13,7 @@ namespace DevExpress.Utils
         int imageIndex = -1;
         public Image Image { get { return image; } set { SetValue(ref image, value, "Image"); } }
         public virtual int ImageIndex { get { return imageIndex; } set { SetValue(ref imageIndex, value, "ImageIndex"); } }
+        public string ImageKey { get; set; } = "";
         public event EventHandler Changed;
         protected void SetValue<T>(ref T field, T value, string name)
         {

@@ -4,5 +4,5 @@ using DevExpress.XtraEditors.ButtonPanel;
 
 namespace DevExpress.Utils
 {
-    public class PeekFormButton : IBaseButton { }
+    public class PeekFormButton : IBaseButton { IButtonProperties IBaseButton.Properties { get { return null; } } }
 }

@@ -14,6 +14,7 @@ namespace DevExpress.XtraBars
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ImageOptions { get; } = new ImageOptions();
+        public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip

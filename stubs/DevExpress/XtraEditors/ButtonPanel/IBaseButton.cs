@@ -1,7 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.ButtonPanel.IBaseButton.
-using System;
-
 namespace DevExpress.XtraEditors.ButtonPanel
 {
-    public interface IBaseButton { }
+    public interface IBaseButton
+    {
+        IButtonProperties Properties { get; }
+    }
 }

@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.ButtonPanel.IButtonProperties.
+namespace DevExpress.XtraEditors.ButtonPanel
+{
+    public interface IButtonProperties
+    {
+        string Caption { get; set; }
+        DevExpress.Utils.ImageOptions ImageOptions { get; }
+    }
+}
