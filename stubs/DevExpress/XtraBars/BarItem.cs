@@ -11,6 +11,7 @@ namespace DevExpress.XtraBars
         public string Caption { get => Strip.Text; set => Strip.Text = value; }
         public int Id { get; set; }
         public string Name { get; set; } = "";
+        public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ImageOptions { get; } = new ImageOptions();

@@ -26,13 +26,14 @@ namespace DevExpress.XtraGrid
 
         public GridControl()
         {
-            Views = new Collection<BaseView>();
+            Views = new ViewRepositoryCollection();
             DoubleBuffered = true;
             SetStyle(ControlStyles.Selectable, true);
             BackColor = SystemColors.Window;
         }
 
-        public Collection<BaseView> Views { get; private set; }
+        public ViewRepositoryCollection Views { get; private set; }
+        public ViewRepositoryCollection ViewCollection { get { return Views; } }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
 
         public BaseView MainView

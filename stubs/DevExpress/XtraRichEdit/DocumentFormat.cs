@@ -5,5 +5,5 @@ using System.ComponentModel;
 using System.Drawing;
 namespace DevExpress.XtraRichEdit
 {
-    public enum DocumentFormat { Undefined, PlainText, Rtf, Html, OpenXml }
+    public enum DocumentFormat { Undefined, PlainText, Rtf, Html, OpenXml, Doc, OpenDocument, Mht, WordML }
 }

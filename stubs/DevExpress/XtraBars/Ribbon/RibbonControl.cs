@@ -21,6 +21,9 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public new RibbonBarItems Items => _items;
         public int MaxItemId { get; set; }
+        public RibbonControlStyle RibbonStyle { get; set; }
+        public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
+        public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);

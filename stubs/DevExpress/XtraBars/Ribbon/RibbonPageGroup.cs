@@ -9,6 +9,7 @@ namespace DevExpress.XtraBars.Ribbon
         public DefaultBoolean CaptionButtonVisible { get; set; } = DefaultBoolean.Default;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public bool AllowMinimize { get; set; } = true;
         public string Name { get; set; } = "";
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";

@@ -80,6 +80,25 @@ namespace DevExpress.XtraGrid.Views.Base
                 return column.ColumnEdit.GetDisplayText(value);
             return column.DisplayFormat.GetDisplayText(value);
         }
+        /// <summary>The view as text: the visible columns' captions, then one line a row of their display texts.</summary>
+        public List<string> GetTextLines(string separator)
+        {
+            var cols = VisibleColumns;
+            var lines = new List<string> { string.Join(separator, cols.Select(c => c.GetCaption())) };
+            for (int r = 0; r < RowCount; r++) lines.Add(string.Join(separator, cols.Select(c => GetRowCellDisplayText(r, c))));
+            return lines;
+        }
+        // Exports write the view's text lines (the plain part: no file format is rendered).
+        void Export(string path, string separator) { System.IO.File.WriteAllLines(path, GetTextLines(separator)); }
+        public void ExportToHtml(string filePath) { Export(filePath, "\t"); }
+        public void ExportToMht(string filePath) { Export(filePath, "\t"); }
+        public void ExportToRtf(string filePath) { Export(filePath, "\t"); }
+        public void ExportToText(string filePath) { Export(filePath, "\t"); }
+        public void ExportToXls(string filePath) { Export(filePath, "\t"); }
+        public void ExportToXls(string filePath, DevExpress.XtraPrinting.XlsExportOptionsEx options) { Export(filePath, "\t"); }
+        public void ExportToXlsx(string filePath) { Export(filePath, "\t"); }
+        public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Export(filePath, "\t"); }
+        public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Export(filePath, options == null ? "," : options.Separator); }
         /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {

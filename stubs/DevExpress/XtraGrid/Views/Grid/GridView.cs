@@ -17,6 +17,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
+        public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public GridGroupSummaryItemCollection GroupSummary { get; } = new GridGroupSummaryItemCollection();
         public bool IsFindPanelVisible { get; private set; }
         public void ShowFindPanel() { IsFindPanelVisible = true; }

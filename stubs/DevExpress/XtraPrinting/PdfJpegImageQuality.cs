@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraPrinting.PdfJpegImageQuality.
+using System;
+
+namespace DevExpress.XtraPrinting
+{
+    public enum PdfJpegImageQuality { Lowest, Low, Medium, High, Highest }
+}
