@@ -457,6 +457,11 @@ Public Class C_GridDX
 
     End Sub
 
+    Public Shared Sub ColumnSetDx(ByRef pColumnByRef As GridColumn, pFormat As String)
+        gvColumnFormat(pColumnByRef, pFormat)
+
+    End Sub
+
     Public Shared Sub SetToFirstCellFocus(ByRef gcEdit As GridControl)
         ' MainView must be an AdvBandedGridView; any other view makes this cast throw
         ' InvalidCastException.

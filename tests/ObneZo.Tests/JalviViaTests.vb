@@ -209,4 +209,44 @@ Public Class JalviViaTests
             Assert.Equal("", te.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ExportToJson_WritesVisibleColumnsOfTheRows()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Using gc = NewGrid()
+            Dim gv = CType(gc.MainView, GridView)
+            gv.Columns("ID").Visible = False
+            gv.Columns("NAME").Caption = "Baumart"
+            Dim file As String = C_PrintXtra.ExportToJson(gv, dir, "holz")
+            Assert.Equal(Path.Combine(dir, "holz.json"), file)
+            Dim json = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(file))
+            Assert.Equal(2, json("DATASET").Count())
+            Assert.Equal("Buche", CStr(json("DATASET")(1)("NAME")))
+            Assert.Null(json("DATASET")(0)("ID"))
+            Assert.Equal("Baumart", CStr(json("COLUMN")("NAME")))
+        End Using
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub ConvertFile_TextToRtfAndPdf_ChangesPathAndPdfGivesFirstPageImage()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim txt As String = Path.Combine(dir, "lieferschein.txt")
+        File.WriteAllText(txt, "Eiche 12,5 fm")
+        Dim target As String = txt
+        Assert.True(c_convertFile.ToDocumentFormat(target, DevExpress.XtraRichEdit.DocumentFormat.Rtf))
+        Assert.Equal(Path.Combine(dir, "lieferschein.rtf"), target)
+        Assert.StartsWith("{\rtf", File.ReadAllText(target))
+        Assert.True(c_convertFile.toPDF(target))
+        Assert.Equal(Path.Combine(dir, "lieferschein.pdf"), target)
+        Assert.Contains("Eiche 12,5 fm", File.ReadAllText(target))
+        Dim jpeg As Byte() = c_convertFile.ToImage(target, File.ReadAllBytes(target))
+        Assert.Equal(New Byte() {&HFF, &HD8}, jpeg.Take(2).ToArray())
+        Dim other As Byte() = {1, 2, 3}
+        Assert.Same(other, c_convertFile.ToImage("bild.png", other))
+        Assert.False(c_convertFile.toPDF(Path.Combine(dir, "fehlt.docx")))
+        Directory.Delete(dir, True)
+    End Sub
 End Class
