@@ -1,12 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.LookAndFeel.UserLookAndFeel.
-using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
-
 namespace DevExpress.LookAndFeel
 {
-    public class UserLookAndFeel
+    /// <summary>Look and feel settings of a control; skins are not drawn by the stand-in.</summary>
+    public class UserLookAndFeel : DevExpress.Skins.ISkinProvider
     {
         public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
         public string SkinName { get; set; } = "";

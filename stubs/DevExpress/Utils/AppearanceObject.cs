@@ -10,11 +10,12 @@ namespace DevExpress.Utils
     {
         public event EventHandler Changed;
         Font font;
-        public Font Font { get { return font; } set { font = value; Changed?.Invoke(this, EventArgs.Empty); } }
+        /// <summary>The font set, else the default font of controls.</summary>
+        public Font Font { get { return font ?? Control.DefaultFont; } set { font = value; Changed?.Invoke(this, EventArgs.Empty); } }
         public void Assign(AppearanceObject source)
         {
             if (source == null) return;
-            font = source.Font; ForeColor = source.ForeColor; BackColor = source.BackColor;
+            font = source.font; ForeColor = source.ForeColor; BackColor = source.BackColor;
             BackColor2 = source.BackColor2; BorderColor = source.BorderColor;
             FontSizeDelta = source.FontSizeDelta; FontStyleDelta = source.FontStyleDelta;
             Changed?.Invoke(this, EventArgs.Empty);

@@ -16,6 +16,7 @@ namespace DevExpress.Utils
         public virtual int ImageIndex { get { return imageIndex; } set { SetValue(ref imageIndex, value, "ImageIndex"); } }
         public Svg.SvgImage SvgImage { get; set; }
         public Size SvgImageSize { get; set; }
+        public string ImageKey { get; set; } = "";
         protected bool HasSvgBitmap { get { return false; } }
         protected bool HasImageUriImage { get { return false; } }
         protected void SetValue<T>(ref T field, T value, string name)

@@ -11,10 +11,12 @@ namespace DevExpress.XtraBars
         public string Caption { get => Strip.Text; set => Strip.Text = value; }
         public int Id { get; set; }
         public string Name { get; set; } = "";
+        public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         public object Tag { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ImageOptions { get; } = new ImageOptions();
+        public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip

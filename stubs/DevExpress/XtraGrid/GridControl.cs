@@ -30,15 +30,15 @@ namespace DevExpress.XtraGrid
 
         public GridControl()
         {
-            Views = new Collection<BaseView>();
+            Views = new ViewRepositoryCollection();
             DoubleBuffered = true;
             SetStyle(ControlStyles.Selectable, true);
             BackColor = SystemColors.Window;
         }
 
-        public Collection<BaseView> Views { get; private set; }
+        public ViewRepositoryCollection Views { get; private set; }
+        public ViewRepositoryCollection ViewCollection { get { return Views; } }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
-        public ViewList ViewCollection { get; } = new ViewList();
         public RepositoryItemList RepositoryItems { get; } = new RepositoryItemList();
         public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
         public bool UseEmbeddedNavigator { get; set; }
@@ -47,7 +47,6 @@ namespace DevExpress.XtraGrid
         public event KeyEventHandler ProcessGridKey;
         public void BeginInit() { }
         public void EndInit() { }
-        public class ViewList : List<BaseView> { public void AddRange(BaseView[] views) { base.AddRange(views); } }
         public class RepositoryItemList : List<DevExpress.XtraEditors.Repository.RepositoryItem> { public void AddRange(DevExpress.XtraEditors.Repository.RepositoryItem[] items) { base.AddRange(items); } }
 
         public BaseView MainView
@@ -130,7 +129,7 @@ namespace DevExpress.XtraGrid
                 foreach (var c in cols)
                 {
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
-                    string text = c.DisplayFormat.GetDisplayText(view.GetRowCellValue(row, c));
+                    string text = view.GetRowCellDisplayText(row, c);
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
                     TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : ForeColor, flags);

@@ -24,6 +24,9 @@ namespace DevExpress.XtraBars.Ribbon
         /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>
         public RibbonBarManager Manager { get; }
         public int MaxItemId { get; set; }
+        public RibbonControlStyle RibbonStyle { get; set; }
+        public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
+        public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);

@@ -19,6 +19,7 @@ namespace DevExpress.XtraEditors.Controls
                 case StringId.XtraMessageBoxCancelButtonText: return "Cancel";
                 case StringId.XtraMessageBoxYesButtonText: return "Yes";
                 case StringId.XtraMessageBoxNoButtonText: return "No";
+                case StringId.LookUpColumnDefaultName: return "Column";
                 default: return id.ToString();
             }
         }

@@ -8,6 +8,6 @@ namespace DevExpress.XtraEditors.Controls
 {
     public enum StringId
     {
-        XtraMessageBoxOkButtonText, XtraMessageBoxCancelButtonText, XtraMessageBoxYesButtonText, XtraMessageBoxNoButtonText
+        XtraMessageBoxOkButtonText, XtraMessageBoxCancelButtonText, XtraMessageBoxYesButtonText, XtraMessageBoxNoButtonText, LookUpColumnDefaultName
     }
 }

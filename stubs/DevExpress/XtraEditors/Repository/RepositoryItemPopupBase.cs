@@ -1,15 +1,15 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemPopupBase.
 using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors.Repository
 {
+    /// <summary>Settings of an editor with a drop-down; a new item has one drop-down button.</summary>
     public class RepositoryItemPopupBase : RepositoryItemButtonEdit
     {
+        public RepositoryItemPopupBase() { Buttons.Add(new DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)); }
         public DevExpress.Utils.KeyShortcut CloseUpKey { get; set; }
         public DevExpress.XtraEditors.Controls.ResizeMode PopupResizeMode { get; set; }
         public DevExpress.XtraEditors.Controls.PopupBorderStyles PopupBorderStyle { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }

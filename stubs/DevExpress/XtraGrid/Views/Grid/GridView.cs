@@ -43,12 +43,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void BestFitColumns() { BestFitColumns(false); }
         public void BestFitColumns(bool fast) { BeginUpdate(); foreach (var c in Columns) c.BestFit(); EndUpdate(); }
 
-        /// <summary>The cell's value as its column's display format shows it ("" for Nothing/DBNull).</summary>
-        public string GetRowCellDisplayText(int rowHandle, GridColumn column)
-        {
-            object v = GetRowCellValue(rowHandle, column);
-            return v == null || v is DBNull ? "" : column.DisplayFormat.GetDisplayText(v);
-        }
         /// <summary>The first row from startRowHandle whose display text in the column equals text, or InvalidRowHandle.</summary>
         public int LocateByDisplayText(int startRowHandle, GridColumn column, string text)
         {
