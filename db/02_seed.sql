@@ -1,6 +1,6 @@
 -- Seed data a first start needs: one organisation, one user to log in with (no password yet: the
 -- login asks for a new one), and the option rows read at start-up. No licence key.
-INSERT INTO ACL (KURZ, ACL, UNZULASSIG) VALUES (N'ZENTRALE', N'Zentrale', 0)
+INSERT INTO ACL (KURZ, ACL, UNZULASSIG, ID_ACL_0) VALUES (N'ZENTRALE', N'Zentrale', 0, 1)
 GO
 INSERT INTO USERS (KURZ, NAME, UNZULASSIG, PASSWORD, PASSWORD_VERSION, LANGUAGE, LANGUAGE_CULTURE, ID_ACL_ZENTRALE)
 VALUES (N'ADMIN', N'Administrator', 0, NULL, NULL, N'DE', N'de-DE', 1)

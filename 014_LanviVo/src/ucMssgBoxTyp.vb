@@ -10,4 +10,12 @@ Public Enum ucMssgBoxTyp
     ''' </summary>
     DefaultButtonCancel = 512
     DefaultButtonNo = 256
+    ''' <summary>
+    ''' Other names the callers of the older twin (030_MelriTo) pass: error and info boxes.
+    ''' </summary>
+    Critical = Fehler
+    ErrorOnlyOk = Fehler
+    ucOk_Error = Fehler
+    UserInfo = Info
+    ucOk_Information = Info
 End Enum

@@ -1,0 +1,74 @@
+Imports System.IO
+Imports DorlaVex
+Imports LanviVo
+Imports Microsoft.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' LanviVo's session rights on a fresh stand-in database (made from db/) in a temp folder.
+''' </summary>
+Public Class LanviVoTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "lanvivo-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True"
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", RepoDbFolder())
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+        End Using
+        C_Data.CloseConnection()
+        C_Data.Instance(_connStr)
+        ' The seeded administrator, whose central organisation is at level 0.
+        C_SharedData.ID_User = 1
+        C_SharedData.ID_USER_VERTRETER = 0
+    End Sub
+
+    Private Shared Function RepoDbFolder() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Return Path.Combine(d.FullName, "db")
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        C_Data.CloseConnection()
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Directory.Delete(_dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub Rights_LevelAndUserRowsDecideTogether()
+        C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1) VALUES ('ADR', 1, 1, 0, 0)")
+        C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1) VALUES ('RECH', 0, 0, 1, 1)")
+        C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, 'ADR', 1, 0)")
+
+        ' Level 0 may write ADR, but the user row allows reading only.
+        Assert.True(C_Rights.IsNodeVisible("ADR"))
+        Assert.True(C_Rights.IsNodeReadOnly("ADR"))
+        C_Data.ExecuteSQL("UPDATE USERS_TREEVIEW SET SCHREIBEN = 1 WHERE TREEVIEW = 'ADR'")
+        Assert.False(C_Rights.IsNodeReadOnly("ADR"))
+
+        ' RECH is open to level 1 only.
+        Assert.False(C_Rights.IsNodeVisible("RECH"))
+        Assert.True(C_Rights.IsNodeReadOnly("RECH"))
+    End Sub
+
+    <Fact>
+    Public Sub Rights_WithoutRows_ReadOnlyExceptLockedNodes_AndNoneWithoutLevel()
+        Assert.True(C_Rights.IsNodeVisible("WALDPFLEGEVERTRAGE"))
+        Assert.True(C_Rights.IsNodeReadOnly("WALDPFLEGEVERTRAGE"))
+        Assert.False(C_Rights.IsNodeVisible("LOSVORGABE"))
+        Assert.False(C_Rights.IsNodeVisible("COCKPIT_UMSATZ"))
+
+        ' A user whose central organisation has no level has no rights.
+        C_Data.ExecuteSQL("UPDATE ACL SET ID_ACL_0 = NULL")
+        Assert.False(C_Rights.IsNodeVisible("WALDPFLEGEVERTRAGE"))
+    End Sub
+
+End Class
