@@ -433,7 +433,7 @@ Public Class C_Data
         End Try
     End Sub
 
-    Public Shared Sub ExecuteSQL(pActionSQL As String, pParameter() As SqlParameter)
+    Public Shared Sub ExecuteSQL(pActionSQL As String, ParamArray pParameter() As SqlParameter)
         Dim wrInTransAction As Boolean = False
         Try
             Using Cmd As New SqlCommand(pActionSQL, _myConnection) With {

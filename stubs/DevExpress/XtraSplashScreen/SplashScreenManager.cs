@@ -22,6 +22,28 @@ namespace DevExpress.XtraSplashScreen
             DefaultSplashForm = null;
             if (!f.IsDisposed) f.Close();
         }
+        /// <summary>The manager of the default wait form while one is shown, else null.</summary>
+        public static SplashScreenManager Default { get; private set; }
+        public bool IsSplashFormVisible { get { return DefaultSplashForm != null && DefaultSplashForm.Visible; } }
+
+        /// <summary>Shows a plain wait form with the caption and description (defaults when null).</summary>
+        public static void ShowDefaultWaitForm(string caption, string description)
+        {
+            CloseForm(false);
+            var f = new Form { Text = caption ?? "Please Wait", FormBorderStyle = FormBorderStyle.FixedDialog, ControlBox = false, ShowInTaskbar = false,
+                               StartPosition = FormStartPosition.CenterScreen, Size = new Size(260, 90), TopMost = true };
+            f.Controls.Add(new Label { Text = description ?? "Loading ...", Dock = DockStyle.Fill, TextAlign = ContentAlignment.MiddleCenter });
+            DefaultSplashForm = f;
+            Default = new SplashScreenManager();
+            f.Show();
+        }
+
+        public static void CloseDefaultWaitForm()
+        {
+            CloseForm(false);
+            Default = null;
+        }
+
         class OverlayHandle : IOverlaySplashScreenHandle
         {
             readonly Control panel;
