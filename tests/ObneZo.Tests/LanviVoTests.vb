@@ -7,7 +7,7 @@ Imports Xunit
 ''' <summary>
 ''' LanviVo's session rights on a fresh stand-in database (made from db/) in a temp folder.
 ''' </summary>
-Public Class LanviVoTests
+Partial Public Class LanviVoTests
     Implements IDisposable
 
     Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "lanvivo-" & Guid.NewGuid().ToString("N"))

@@ -1,0 +1,37 @@
+-- Tables that LanviVo reads: the licence key (shipped empty, no key) and the rights on the nodes of the main tree.
+-- Licence key and company of the licence holder: shipped empty, no key.
+CREATE TABLE LIZENZ_KEY (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    LIZENZ_KEY NVARCHAR(100) NULL,
+    FIRMA_NAME NVARCHAR(500) NULL,
+    FIRMA_STRASSE NVARCHAR(500) NULL,
+    FIRMA_PLZ NVARCHAR(500) NULL,
+    FIRMA_ORT NVARCHAR(500) NULL
+)
+GO
+-- Rights on the nodes of the main tree: per organisation level (ACL_TREEVIEW) and per user (USERS_TREEVIEW).
+CREATE TABLE ACL_TREEVIEW (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    TREEVIEW NVARCHAR(100) NOT NULL,
+    GROUP_LDNR INT NULL,
+    LESEN_0 BIT NULL,
+    SCHREIBEN_0 BIT NULL,
+    LESEN_1 BIT NULL,
+    SCHREIBEN_1 BIT NULL,
+    LESEN_2 BIT NULL,
+    SCHREIBEN_2 BIT NULL,
+    LESEN_3 BIT NULL,
+    SCHREIBEN_3 BIT NULL,
+    LESEN_4 BIT NULL,
+    SCHREIBEN_4 BIT NULL
+)
+GO
+CREATE TABLE USERS_TREEVIEW (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID_USERS INT NOT NULL,
+    TREEVIEW NVARCHAR(100) NOT NULL,
+    LESEN BIT NULL,
+    SCHREIBEN BIT NULL,
+    WEB BIT NULL
+)
+GO

@@ -1,0 +1,33 @@
+Imports DorlaVex
+Imports LanviVo
+Imports Xunit
+
+''' <summary>
+''' LanviVo's licence counts and options. Out of the build until C_Licence, C_Optionen and C_MssgBox
+''' are built (they need 025_ObraBex, 024_ValvaLia and 022_WfpLocCore's C_Loc): see README.md.
+''' </summary>
+Partial Public Class LanviVoTests
+
+    <Fact>
+    Public Sub LizenzFill_WithoutLicenceRows_GivesNoSeats_AndABadKeyGivesNone()
+        C_SharedData.LizenzFill()
+        Assert.Equal(0, C_SharedData.Lizenz("BASIS"))
+        Assert.Equal(0, C_SharedData.LizenzId("BASIS"))
+
+        C_Data.ExecuteSQL("INSERT INTO LIZENZ_MODULE (MODULE, MODULE_KEY, ANZAHL) VALUES ('BASIS', 'not-a-key', 5)")
+        C_SharedData.LizenzFill()
+        Assert.Equal(0, C_SharedData.Lizenz("BASIS"))
+        Assert.Equal(1, C_SharedData.LizenzId("BASIS"))
+        Assert.True(IsDBNull(C_Data.Table("SELECT MODULE_KEY FROM LIZENZ_MODULE").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Optionen_WrittenValuesReadBack_AndAMissingOneIsEmpty()
+        C_Optionen.SetText("DEMO_CLIENT", "NRW")
+        C_Optionen.SetNumber("CHECK_SETTINGS_ON_START", 7)
+        Assert.Equal("NRW", C_Optionen.GetText("DEMO_CLIENT"))
+        Assert.Equal(7, C_Optionen.GetNumber("CHECK_SETTINGS_ON_START"))
+        Assert.Equal("", C_Optionen.GetText("NO_SUCH_OPTION"))
+    End Sub
+
+End Class
