@@ -101,6 +101,21 @@ Partial Public Class C_Loc
         Return String.Join(",", pIds)
     End Function
 
+    ''' <summary>
+    ''' Puts the program's own icons (res_RibbIconsSvg, 010_MyResources) in place of the images of the same name
+    ''' in the form's small and large SVG collections; the other images stay as the designer loaded them.
+    ''' </summary>
+    Public Shared Sub LoadSvgImageCollections(ByRef pFormByRef As Object, pSvgSmall As DevExpress.Utils.SvgImageCollection, pSvgLarge As DevExpress.Utils.SvgImageCollection)
+        Dim vRes As New Resources.ResourceManager("WfpLoc.res_RibbIconsSvg", Assembly.Load("MyResources"))
+        For Each vColl In {pSvgSmall, pSvgLarge}
+            If vColl Is Nothing Then Continue For
+            For Each vKey As String In vColl.Keys.ToList
+                Dim vImage = TryCast(vRes.GetObject(vKey), DevExpress.Utils.Svg.SvgImage)
+                If vImage IsNot Nothing Then vColl(vKey) = vImage
+            Next
+        Next
+    End Sub
+
     ''' <summary>The database server's current time, written so it can stand in an SQL date literal.</summary>
     Public Shared Function DatabaseActualTime() As String
         Dim vTime As Date = CDate(C_Data.Table("SELECT GETDATE() AS ACTUAL_TIME").Rows(0)(0))

@@ -119,4 +119,17 @@ Public Class WfpLocCoreTests
         Assert.Equal("ID=3 is NOT DEFINED", vCol.Item("3"))   ' no English text
         Assert.Equal("ID=99 is NOT DEFINED", vCol.Item("99"))
     End Sub
+
+    <Fact>
+    Public Sub LoadSvgImageCollections_PutsTheProgramsIconsInPlace()
+        Dim vSmall As New DevExpress.Utils.SvgImageCollection
+        vSmall.Add("3trafficlightsrimmed", "MidetorSVGImageGallery.Icons.3trafficlightsrimmed.svg", "MidetorSVGImageGallery")
+        vSmall.Add("onlyInTheGallery", "MidetorSVGImageGallery.Icons.onlyInTheGallery.svg", "MidetorSVGImageGallery")
+        Dim vOther = vSmall("onlyInTheGallery")
+
+        C_Loc.LoadSvgImageCollections(Nothing, vSmall, Nothing)
+
+        Assert.Contains("<svg", vSmall("3trafficlightsrimmed").Text)
+        Assert.Same(vOther, vSmall("onlyInTheGallery"))
+    End Sub
 End Class
