@@ -69,7 +69,8 @@ Partial Public Class C_Loc
     Private Shared Function FindFormObject(pForm As Object, pName As String, pInclUserControls As Boolean) As Object
         If TypeOf pForm Is Control Then
             For Each vCtrl As Control In CType(pForm, Control).Controls.Find(pName, True)
-                If pInclUserControls OrElse vCtrl.Parent Is pForm OrElse ParentTypCtrl(vCtrl.Parent) Then Return vCtrl
+                Dim vParent As Object = vCtrl.Parent
+                If pInclUserControls OrElse vParent Is pForm OrElse ParentTypCtrl(vParent) Then Return vCtrl
             Next
         End If
         Const vFlags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
