@@ -5,8 +5,9 @@ using System.ComponentModel;
 using System.Drawing;
 namespace DevExpress.DataAccess.Sql
 {
-    /// <summary>Holds its connection, queries and relations; Fill raises ConfigureDataConnection. The rows a report
-    /// reads come from Result, a DataSet that the program or a test may fill (tables named after the queries).</summary>
+    /// <summary>Holds its connection, queries and relations; Fill raises ConfigureDataConnection and, where the
+    /// connection is a connection string, runs the queries into Result (tables named after the queries, joined by
+    /// the relations). The rows a report reads come from Result.</summary>
     public class SqlDataSource : Component, IListSource
     {
         public SqlDataSource() { }
@@ -21,11 +22,16 @@ namespace DevExpress.DataAccess.Sql
         public string ResultSchemaSerializable { get; set; }
         public System.Data.DataSet Result { get; } = new System.Data.DataSet();
         public event EventHandler<ConfigureDataConnectionEventArgs> ConfigureDataConnection;
-        public void Fill()
+        public void Fill() { Fill(null); }
+        /// <summary>Fill with the values of the report's parameters that the queries' expressions name ("?p").</summary>
+        internal void Fill(Func<string, object> parameterValue)
         {
             var e = new ConfigureDataConnectionEventArgs(ConnectionName, ConnectionParameters);
             ConfigureDataConnection?.Invoke(this, e);
             ConnectionParameters = e.ConnectionParameters;
+            var custom = ConnectionParameters as DevExpress.DataAccess.ConnectionParameters.CustomStringConnectionParameters;
+            if (custom != null && !string.IsNullOrEmpty(custom.ConnectionString) && Queries.Count > 0)
+                SqlDataSourceFiller.Fill(this, custom.ConnectionString, parameterValue);
         }
         bool IListSource.ContainsListCollection { get { return true; } }
         System.Collections.IList IListSource.GetList() { return ((IListSource)Result).GetList(); }

@@ -23,7 +23,7 @@ namespace DevExpress.XtraReports.UI
             report.OnBeforePrint(e);
             if (e.Cancel) return lines;
             var sql = report.DataSource as DevExpress.DataAccess.Sql.SqlDataSource;
-            if (sql != null) sql.Fill();
+            if (sql != null) sql.Fill(ParameterValue);
             PrintReport(report, Rows(report.DataSource, report.DataMember, null));
             report.OnAfterPrint(EventArgs.Empty);
             return lines;

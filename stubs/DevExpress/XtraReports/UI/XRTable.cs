@@ -5,7 +5,7 @@ using System.ComponentModel;
 using System.Drawing;
 namespace DevExpress.XtraReports.UI
 {
-    public class XRTable : XRControl
+    public class XRTable : XRControl, ISupportInitialize
     {
         public XRTable() { Rows = new XRTableRowCollection(this); }
         public XRTableRowCollection Rows { get; }

@@ -1,0 +1,96 @@
+Imports System.IO
+Imports DevExpress.XtraReports.UI
+Imports Microsoft.Data.SqlClient
+Imports ObtaTro
+Imports Xunit
+
+''' <summary>
+''' The reports that 016_CylaRa's C_Reports creates (the copies built in 026_ObtaTro), on rows inserted into a fresh
+''' stand-in database: the report's stored procedures fill it, the printed text is read from the export.
+''' </summary>
+Public Class CylaRaTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "cylara-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=CylaRaTest;Integrated Security=True"
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        ' The stand-in makes the missing database from db/ at its first open.
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", RepoDbFolder())
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+        End Using
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+        ' As C_Reports does before it creates a report (FillReportVaribles) and the program at its start.
+        C_RepSharedData.SetConnectionString = _connStr
+        C_RepSharedData.ID_USER = 1
+        C_RepSharedData.ID_ACL = 1
+    End Sub
+
+    Private Shared Function RepoDbFolder() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Return Path.Combine(d.FullName, "db")
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        C_RepSharedData.CloseSqlConnection()
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Directory.Delete(_dir, True)
+    End Sub
+
+    Private Sub Exec(sql As String)
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Using cmd As New SqlCommand(sql, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Printed(rep As XtraReport) As String()
+        Dim file As String = Path.GetTempFileName()
+        Try
+            rep.ExportToText(file)
+            Return IO.File.ReadAllLines(file)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub TimberList_PrintsTheListItsLotsAndTimberRows()
+        Exec("INSERT INTO ADR (KURZ, FIRMA) VALUES (N'WB Huber', N'Forstbetrieb Huber')")
+        Exec("UPDATE ACL SET ID_ADR = 1 WHERE ID = 1")
+        Exec("INSERT INTO T_FWJ (KURZ) VALUES (N'FWJ26')")
+        Exec("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        Exec("INSERT INTO T_HOLZSORTE (KURZ) VALUES (N'ST')")
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
+        Exec("INSERT INTO HAB_KOPF (NAME, ID_ACL, ID_T_FWJ, BEMERKUNG_INTERN) VALUES (N'Hieb Nordhang', 1, 1, N'Abfuhr bis Mai')")
+        Exec("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Anderer Hieb', 1)")
+        Exec("INSERT INTO HAB_LOS_KOPF (ID_HAB_KOPF, LOSNR, ID_ADR_WB) VALUES (1, N'L-7', 1)")
+        Exec("INSERT INTO HAB (ID_HAB_KOPF, ID_LOS_KOPF, NUMMER, POLTER_NUMMER, ID_T_HOLZART, ID_T_HOLZSORTE, ID_T_ME, MENGE) VALUES (1, 1, N'101', N'P1', 1, 1, 1, 12.5)")
+        Exec("INSERT INTO HAB (ID_HAB_KOPF, ID_LOS_KOPF, NUMMER, POLTER_NUMMER, ID_T_HOLZART, ID_T_HOLZSORTE, ID_T_ME, MENGE) VALUES (1, 1, N'102', N'P1', 1, 1, 1, 3.25)")
+        Exec("INSERT INTO HAB (ID_HAB_KOPF, NUMMER, MENGE) VALUES (2, N'900', 1)")
+
+        ' As C_Reports.Get_R_HAB creates it (no template: the designed layout).
+        Dim lines As String() = Printed(New R_HAB("", "1"))
+
+        Assert.Contains("Hieb Nordhang", lines)
+        Assert.Contains("FWJ26", lines)
+        Assert.Contains("L-7", lines)
+        Assert.Contains("WB Huber", lines)
+        Assert.Contains("101" & vbTab & "P1" & vbTab & "ST" & vbTab & "FI" & vbTab & vbTab & vbTab & "12.5" & vbTab & "Fm", lines)
+        Assert.Contains("102" & vbTab & "P1" & vbTab & "ST" & vbTab & "FI" & vbTab & vbTab & vbTab & "3.25" & vbTab & "Fm", lines)
+        ' The sums per assortment and species of the lot.
+        Assert.Contains("ST" & vbTab & "FI" & vbTab & vbTab & vbTab & "15.75" & vbTab & "Fm", lines)
+        ' Only the list asked for.
+        Assert.DoesNotContain("Anderer Hieb", lines)
+        Assert.DoesNotContain(lines, Function(l) l.StartsWith("900"))
+    End Sub
+
+End Class
