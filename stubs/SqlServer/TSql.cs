@@ -85,7 +85,8 @@ namespace Microsoft.Data.SqlClient
             if (Regex.IsMatch(s, @"^\s*CREATE\s+TABLE\b", I))
             {
                 s = Regex.Replace(s, @"\b(BIGINT|INT|SMALLINT|INTEGER)\s+IDENTITY\s*(\(\s*\d+\s*,\s*\d+\s*\))?(\s+NOT\s+NULL)?(\s+PRIMARY\s+KEY)?(\s+(NON)?CLUSTERED)?", "INTEGER PRIMARY KEY AUTOINCREMENT", I);
-                s = Regex.Replace(s, @"\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", I);
+                // Types only: not a column named like one (TEXT NVARCHAR(100), [TEXT]).
+                s = Regex.Replace(s, @"(?<!([(,]\s*|""))\b(N?VARCHAR|N?CHAR|N?TEXT)\b(?!"")(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", I);
                 s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
             }
             s = Top(s);

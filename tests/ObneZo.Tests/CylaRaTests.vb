@@ -93,4 +93,46 @@ Public Class CylaRaTests
         Assert.DoesNotContain(lines, Function(l) l.StartsWith("900"))
     End Sub
 
+    Private Shared Function TableRow(ParamArray texts As String()) As XRTableRow
+        Dim row As New XRTableRow()
+        For Each t In texts
+            row.Cells.Add(New XRTableCell() With {.Text = t})
+        Next
+        Return row
+    End Function
+
+    <Fact>
+    Public Sub Invoice_PrintsHeaderTimberRowsAndVatFromTheDatabase()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'SAEGE', N'Sägewerk Berger', N'Talweg 3', N'4020', N'Linz')")
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
+        Exec("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'IN-HV-04', N'Gesamtbetrag brutto', N'Total gross')")
+        Exec("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, RE_NUMMER, BERICHTART, DATUM_RECH, BRUTTOPREIS, SKONTO1) VALUES (1, 1, N'RE-2026-17', N'Rechnung', '2026-03-02', 1130.00, 2)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 12.5, 1, 1000.00, 13)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, SUBTOTAL, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 1, 12.5, 1, 1000.00, 13)")
+
+        ' As C_Reports.Get_R_RechSo creates it for C_Rech.CreateRechnungDocument (no template): the timber table's
+        ' caption row and rows come from the caller, no goods rows.
+        Dim holz As XRTableRow() = {TableRow("Menge", "Preis"), TableRow("12,5 Fm", "1.000,00")}
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Dim lines As String()
+        Try
+            lines = Printed(New R_RechSo("", "1", holz, New XRTableRow() {}, Nothing, 0, 0, 0))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+
+        Assert.Contains("RE-2026-17", lines)
+        Assert.Contains("02.03.2026", lines)
+        Assert.Contains("Menge" & vbTab & "Preis", lines)
+        Assert.Contains("12,5 Fm" & vbTab & "1.000,00", lines)
+        ' The sums of the timber rows (the subtotal row left out) and the VAT per rate, from the database.
+        Assert.Contains("12,500 Fm", lines)
+        Assert.Contains("1.000,00", lines)
+        Assert.Contains("13" & vbTab & "ja" & vbTab & "1.000,00", lines)
+        Assert.Contains(lines, Function(l) l.EndsWith("1.000,00" & vbTab & "13" & vbTab & "130,00"))
+        ' The message text comes from the database, in the report's language.
+        Assert.Contains("Gesamtbetrag brutto", lines)
+    End Sub
+
 End Class

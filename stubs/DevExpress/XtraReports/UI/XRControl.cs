@@ -11,7 +11,7 @@ namespace DevExpress.XtraReports.UI
         public XRControl() { Controls = new XRControlCollection(this); }
         public string Name { get; set; }
         public virtual string Text { get; set; }
-        public object Tag { get; set; }
+        public object Tag { get; set; } = "";
         public bool Visible { get; set; } = true;
         public DevExpress.Utils.PointFloat LocationFloat { get; set; }
         public SizeF SizeF { get { return size; } set { size = value; } }
@@ -50,7 +50,13 @@ namespace DevExpress.XtraReports.UI
         public bool CanGrow { get; set; } = true;
         public bool CanShrink { get; set; }
         public bool KeepTogether { get; set; }
-        public DevExpress.Drawing.DXFont Font { get; set; }
+        private DevExpress.Drawing.DXFont font;
+        /// <summary>The control's own font, else its parent's (the report's default: Arial 9.75 pt).</summary>
+        public DevExpress.Drawing.DXFont Font
+        {
+            get { return font ?? (Parent != null ? Parent.Font : new DevExpress.Drawing.DXFont("Arial", 9.75f)); }
+            set { font = value; }
+        }
         public Color ForeColor { get; set; } = Color.Black;
         public Color BackColor { get; set; } = Color.Transparent;
         public Color BorderColor { get; set; } = Color.Black;

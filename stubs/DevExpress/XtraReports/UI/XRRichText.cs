@@ -6,7 +6,7 @@ using System.Drawing;
 namespace DevExpress.XtraReports.UI
 {
     /// <summary>Keeps its RTF; Text is the plain text of it (read by the framework's RichTextBox).</summary>
-    public class XRRichText : XRControl
+    public class XRRichText : XRControl, ISupportInitialize
     {
         private string rtf;
         public string Rtf
@@ -20,6 +20,8 @@ namespace DevExpress.XtraReports.UI
             }
         }
         public string Html { get; set; }
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
         public string SerializableRtfString { get { return Rtf; } set { Rtf = value; } }
         public void LoadFile(string path) { Rtf = System.IO.File.ReadAllText(path); }
         public void LoadFile(System.IO.Stream stream, DevExpress.XtraReports.UI.XRRichTextStreamType type) { using (var r = new System.IO.StreamReader(stream)) { if (type == XRRichTextStreamType.RtfText) Rtf = r.ReadToEnd(); else Text = r.ReadToEnd(); } }
