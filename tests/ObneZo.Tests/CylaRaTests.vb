@@ -39,6 +39,7 @@ Public Class CylaRaTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         C_RepSharedData.CloseSqlConnection()
+        DorlaVex.C_Data.CloseConnection()
         Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
         Directory.Delete(_dir, True)
     End Sub
@@ -133,6 +134,26 @@ Public Class CylaRaTests
         Assert.Contains(lines, Function(l) l.EndsWith("1.000,00" & vbTab & "13" & vbTab & "130,00"))
         ' The message text comes from the database, in the report's language.
         Assert.Contains("Gesamtbetrag brutto", lines)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceSums_QuantitiesPerUnitWithoutSubtotals()
+        DorlaVex.C_Data.Instance(_connStr)
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Rm')")
+        Exec("INSERT INTO RECH_KOPF (RE_NUMMER) VALUES (N'RE-1')")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS) VALUES (1, 10.25, 1, 500)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS) VALUES (1, 2.25, 1, 120)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS) VALUES (1, 4, 2, 80)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, SUBTOTAL, MENGE, ID_T_ME, PREIS) VALUES (1, 1, 12.5, 1, 620)")
+
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal("12,500 Fm, 4,000 Rm", New CylaRa.C_R_Rech().SumHolzMengen(1))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
 End Class
