@@ -117,6 +117,10 @@ Partial Public Class F_Message
 
     End Sub
 
+    Private Sub xtcMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles xtcMain.SelectedPageChanged
+        EnableButtons()
+    End Sub
+
 #Region "Inbox"
     Private Sub RefreshInbox()
         ' The task join is limited to tasks assigned to the current user. IST_AUFGABE is therefore
