@@ -1,0 +1,250 @@
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraGrid.Views.Grid
+Imports LanviVo
+Imports DorlaVex
+Imports JalviVia
+Imports ZenroRa
+
+Partial Public Class F_A_T_GEMARKUNG
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    ''' <summary>
+    ''' Fills the fields and the owner grid from the focused district, and shows its map objects.
+    ''' </summary>
+    Private Sub gvGemarkung_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvGemarkung.FocusedRowChanged
+        Dim drRow As DataRow = gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)
+        Dim intID As Integer = 0
+        If gvGemarkung.FocusedRowHandle < 0 OrElse drRow Is Nothing Then
+            C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
+        Else
+            intID = CInt(drRow("ID"))
+            ucnID.Value = drRow("ID").ToString
+            uchACLOrg.ValueID = drRow("ID_ACL_ORG").ToString
+            uchACLOrg.Value = drRow("ACL_ORG_KURZ").ToString
+            uchNationen.ValueID = drRow("ID_T_NATIONEN").ToString
+            uchNationen.Value = drRow("T_NATIONEN_KURZ").ToString
+            uchBundesland.ValueID = drRow("ID_T_BUNDESLAND").ToString
+            uchBundesland.Value = drRow("T_BUNDESLAND_KURZ").ToString
+            uchLandkreis.ValueID = drRow("ID_T_LANDKREIS").ToString
+            uchLandkreis.Value = drRow("T_LANDKREIS_NUMMER").ToString
+            uctGemeindeSchls.Value = drRow("GEMEINDESCHLUESSEL").ToString
+            uctGemeinde.Value = drRow("GEMEINDE").ToString
+            uctGemarkungKnzhl.Value = drRow("GEMARKUNGSKENNZAHL").ToString
+            uctGemarkung.Value = drRow("GEMARKUNG").ToString
+            ucnFlur.Value = drRow("FLUR").ToString
+            ucnZaehler.Value = drRow("ZAEHLER").ToString
+            ucnNenner.Value = drRow("NENNER").ToString
+            ' Set after Flur, Zaehler and Nenner, whose change handlers rebuild it.
+            uctFlurstuck.Value = drRow("FLURSTUECK").ToString
+            uctOrtsname.Value = drRow("ORTSNAME").ToString
+            ucnHektar.Value = drRow("HEKTAR").ToString
+            ucnLDNR.Value = drRow("LDNR").ToString
+            uccStandart.ValueChecked = CBool(drRow("STANDART"))
+            uccUnzulassig.ValueChecked = CBool(drRow("UNZULASSIG"))
+        End If
+
+        RefreshWaldbesitzer(intID)
+
+        If tgsShowMap.Checked And intID > 0 Then SelectGeoObject(CStr(intID))
+
+        EnableButtons(True)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the owners of one district (ADR_GEMARKUNGEN) into the owner grid; 0 gives an empty
+    ''' list for a new district.
+    ''' </summary>
+    Private Sub RefreshWaldbesitzer(pIdTGemarkung As Integer)
+        dtGemWaldbesizter = C_Data.Table("SELECT AG.ID, AG.ID_T_GEMARKUNG, AG.ID_ADR_WB, ADR.KURZBEZEICHNUNG, AG.ANTEIL " &
+                                         " FROM ADR_GEMARKUNGEN AG LEFT JOIN ADR ON ADR.ID = AG.ID_ADR_WB " &
+                                         " WHERE AG.ID_T_GEMARKUNG = @ID_T_GEMARKUNG",
+                                         {C_Data.ParBindInt32("ID_T_GEMARKUNG", pIdTGemarkung)})
+        gcAdrWB.DataSource = dtGemWaldbesizter
+    End Sub
+
+    Private Sub bbiNeu_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiNeu.ItemClick
+        EnableButtons(False)
+        bbiNeu.Tag = "NEW"
+        alDelMapObj = New ArrayList
+        C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
+        RefreshWaldbesitzer(0)
+
+        ucnID.Value = C_Data.Table(" SELECT CASE WHEN MAX(T_GEMARKUNG.ID) IS NULL THEN 1 ELSE MAX(T_GEMARKUNG.ID)+1 END AS NEW_ID FROM T_GEMARKUNG ").Rows(0)("NEW_ID").ToString
+
+        ' The organisation starts as the one the form was opened for.
+        Dim dtACL As DataTable = C_Data.Table("SELECT ACL.ID, ACL.KURZ, ACL.LANG FROM ACL WHERE ACL.ID = @ID", {C_Data.ParBindInt32("ID", IdACL)})
+        If dtACL.Rows.Count > 0 Then
+            uchACLOrg.ValueID = dtACL.Rows(0)("ID").ToString
+            uchACLOrg.Value = dtACL.Rows(0)("KURZ").ToString
+            uchACLOrg.ValueLong = dtACL.Rows(0)("LANG").ToString
+        End If
+
+        ucnID.ValueLock = False
+        ucnID.Focus()
+    End Sub
+
+    Private Sub bbiBearbeiten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
+        EnableButtons(False)
+        bbiNeu.Tag = ""
+        alDelMapObj = New ArrayList
+        uctGemarkung.Focus()
+    End Sub
+
+    Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
+        If Not C_Layout.RequiredCheckDX("", gcGemarkungs) Then Exit Sub
+
+        ' A pending edit in the owner grid is posted first, so it is saved with the district.
+        gvAdrWB.CloseEditor()
+        If Not gvAdrWB.UpdateCurrentRow() Then Exit Sub
+
+        If UniqueID() Then
+            C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.Fehler, "", "")
+            ucnID.Focus()
+            Exit Sub
+        End If
+        If UniqueValue() Then
+            C_MssgBox.Meldung("FE-SD-01{" & uctGemarkung.ValueCaption & "}", ucMssgBoxTyp.Critical, "", "")
+            uctGemarkung.Focus()
+            Exit Sub
+        End If
+
+        ' The owners' shares may add up to 100 at most.
+        Dim dAnteil As Decimal = 0
+        For Each drWB As DataRow In dtGemWaldbesizter.Rows
+            If drWB.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(drWB("ANTEIL")) Then dAnteil += CDec(drWB("ANTEIL"))
+        Next
+        If dAnteil > 100 Then
+            C_MssgBox.Meldung("FE-SD-08", ucMssgBoxTyp.Critical, "", "")
+            gvAdrWB.Focus()
+            Exit Sub
+        End If
+
+        Dim intID As Integer
+        If bbiNeu.Tag = "NEW" Then
+            C_Data.Table("wfp_T_GEMARKUNG_INS", {C_Data.ParBindInt32("ID", ucnID.Value),
+                                                 C_Data.ParBindInt32("ID_ACL_ORG", uchACLOrg.ValueID)})
+            intID = CInt(ucnID.Value)
+        Else
+            intID = CInt(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID"))
+        End If
+
+        C_Layout.ExecuteFormatSQL("T_GEMARKUNG", "ID", intID, {
+                                  {"ID", ucnID},
+                                  {"ID_ACL_ORG", uchACLOrg},
+                                  {"ID_T_NATIONEN", uchNationen},
+                                  {"ID_T_BUNDESLAND", uchBundesland},
+                                  {"ID_T_LANDKREIS", uchLandkreis},
+                                  {"GEMEINDESCHLUESSEL", uctGemeindeSchls},
+                                  {"GEMEINDE", uctGemeinde},
+                                  {"GEMARKUNGSKENNZAHL", uctGemarkungKnzhl},
+                                  {"GEMARKUNG", uctGemarkung},
+                                  {"FLUR", ucnFlur},
+                                  {"ZAEHLER", ucnZaehler},
+                                  {"NENNER", ucnNenner},
+                                  {"FLURSTUECK", uctFlurstuck},
+                                  {"ORTSNAME", uctOrtsname},
+                                  {"HEKTAR", ucnHektar},
+                                  {"LDNR", ucnLDNR},
+                                  {"STANDART", uccStandart},
+                                  {"UNZULASSIG", uccUnzulassig}})
+
+        If uccStandart.ValueChecked Then
+            C_Data.ExecuteSQL("UPDATE T_GEMARKUNG SET STANDART = 0 WHERE ID <> @ID", {C_Data.ParBindInt32("ID", intID)})
+        End If
+
+        ' Owner rows: added, changed and removed rows of the owner grid.
+        For Each drWB As DataRow In dtGemWaldbesizter.Rows
+            Select Case drWB.RowState
+                Case DataRowState.Added
+                    C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_T_GEMARKUNG, ID_ADR_WB, ANTEIL) VALUES (@ID_T_GEMARKUNG, @ID_ADR_WB, @ANTEIL)",
+                                      {C_Data.ParBindInt32("ID_T_GEMARKUNG", intID),
+                                       C_Data.ParBindInt32("ID_ADR_WB", drWB("ID_ADR_WB")),
+                                       C_Data.ParBindDec("ANTEIL", 18, 4, drWB("ANTEIL").ToString)})
+                Case DataRowState.Modified
+                    C_Data.ExecuteSQL("UPDATE ADR_GEMARKUNGEN SET ID_ADR_WB = @ID_ADR_WB, ANTEIL = @ANTEIL WHERE ID = @ID",
+                                      {C_Data.ParBindInt32("ID_ADR_WB", drWB("ID_ADR_WB")),
+                                       C_Data.ParBindDec("ANTEIL", 18, 4, drWB("ANTEIL").ToString),
+                                       C_Data.ParBindInt32("ID", drWB("ID"))})
+                Case DataRowState.Deleted
+                    C_Data.ExecuteSQL("DELETE FROM ADR_GEMARKUNGEN WHERE ID = @ID",
+                                      {C_Data.ParBindInt32("ID", drWB("ID", DataRowVersion.Original))})
+            End Select
+        Next
+
+        ' Map objects removed on the map while editing are deleted with their positions now.
+        For Each tag As GeoTag In alDelMapObj
+            If IsNumeric(tag.ID_TABLE_GEO) Then
+                Dim dtGeoPos As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_GEMARKUNG_GEO WHERE ID = @ID", {C_Data.ParBindInt32("ID", tag.ID_TABLE_GEO)})
+                C_Data.ExecuteSQL("DELETE FROM T_GEMARKUNG_GEO WHERE ID = @ID", {C_Data.ParBindInt32("ID", tag.ID_TABLE_GEO)})
+                For Each drPos As DataRow In dtGeoPos.Rows
+                    C_Data.ExecuteSQL("DELETE FROM GEO_POSITION WHERE ID = @ID", {C_Data.ParBindInt32("ID", drPos(0))})
+                Next
+            End If
+        Next
+        alDelMapObj = New ArrayList
+
+        bbiNeu.Tag = ""
+        EnableButtons(True)
+        RefreshGrid(intID)
+        gvGemarkung_FocusedRowChanged(Nothing, Nothing)
+    End Sub
+
+    Private Sub bbiLoschen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiLoschen.ItemClick
+        Dim intID As Integer = CInt(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID"))
+        If C_Delete.T_GEMARKUNG(CStr(intID)) Then
+            gvGemarkung.GetFocusedDataRow.Delete()
+            Application.DoEvents()
+
+            Dim intNextID As Integer = 0
+            If gvGemarkung.FocusedRowHandle >= 0 Then
+                intNextID = CInt(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID"))
+            End If
+            RefreshGrid(intNextID)
+            EnableButtons(True)
+        End If
+    End Sub
+
+    Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
+        ' Objects removed on the map are only dropped from the overlay, so they are drawn again.
+        If alDelMapObj.Count > 0 Then
+            alDelMapObj = New ArrayList
+            RefreshGmap(False)
+        End If
+        gvGemarkung_FocusedRowChanged(Nothing, Nothing)
+        ucnID.ValueLock = True
+        EnableButtons(True)
+    End Sub
+
+    Private Sub bbiClose_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiClose.ItemClick
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Picks the focused district; Run hands its ID back to the caller.
+    ''' </summary>
+    Private Sub bbiAuswahl_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAuswahl.ItemClick
+        If gvGemarkung.FocusedRowHandle < 0 Then Exit Sub
+        bAusWahl = True
+        Me.Close()
+    End Sub
+
+    Private Sub gvGemarkung_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles gvGemarkung.BeforeLeaveRow
+        ' Zeilenwechsel nur erlaubt, wenn bearbeiten/neu nicht aktiv
+        e.Allow = bbiClose.Enabled
+    End Sub
+
+    Private Sub gvGemarkung_DoubleClick(sender As Object, e As EventArgs) Handles gvGemarkung.DoubleClick
+        Dim view As GridView = CType(sender, GridView)
+        Dim info As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = view.CalcHitInfo(view.GridControl.PointToClient(Control.MousePosition))
+        If info.InRow Then
+            ' Help mode picks the row, otherwise it edits, and only when that button is enabled.
+            If bolHelp Then
+                If bbiAuswahl.Enabled And bbiAuswahl.Visibility = BarItemVisibility.Always Then bbiAuswahl.PerformClick()
+            ElseIf bbiBearbeiten.Enabled And bbiBearbeiten.Visibility = BarItemVisibility.Always Then
+                bbiBearbeiten.PerformClick()
+            End If
+        End If
+    End Sub
+
+End Class
