@@ -377,7 +377,7 @@ Partial Public Class F_ModelsDX
 
         bolChange = True
     End Sub
-    Private Sub riceChkGlobal_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles riceChkGlobal.EditValueChanging
+    Private Sub riceChkGlobal_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles riceChkGlobal.EditValueChanging, riceSubLevel.EditValueChanging, riceIST_HAB.EditValueChanging
         If bolLoad Then Exit Sub
         If sender.parent Is Nothing Then Exit Sub
         If sender.parent.FocusedNode Is Nothing Then Exit Sub
