@@ -450,6 +450,35 @@ Partial Public Class F_KLR_SollStunden
     End Sub
 
     ''' <summary>
+    ''' Prefills every empty working day (a day of the month that is neither weekend nor holiday)
+    ''' with the hours the user enters. The grid is left in edit mode, so Save writes it.
+    ''' </summary>
+    Private Sub bbiStundenVorfullen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiStundenVorfullen.ItemClick
+        Dim strStunden As String = ""
+        Dim frm As New F_InputBox
+        Dim bolOk As Boolean = frm.Run("", bbiStundenVorfullen.Caption & ":", strStunden, "")
+        frm.Dispose()
+        If Not bolOk OrElse c_format.to_decimal(strStunden) <= 0 Then Exit Sub
+        Dim decStunden As Decimal = c_format.to_decimal(strStunden)
+
+        If Not bbiSpeichern.Enabled Then bbiBearbeiten.PerformClick()
+        If Not bbiSpeichern.Enabled Then Exit Sub
+
+        For i As Integer = 0 To bgvStunden.DataRowCount - 1
+            Dim dr As DataRow = bgvStunden.GetDataRow(i)
+            If dr Is Nothing Then Continue For
+            Dim intTag As Integer = CInt("0" & dr("TAG_NR").ToString)
+            For intMonat As Integer = 1 To 12
+                If dr("TAG_NAME_" & intMonat).ToString <> "" AndAlso dr("TAG_STUNDEN_" & intMonat).ToString = "" AndAlso
+                   Not IsWeekned(intMonat, intTag) AndAlso Not IsHoliday(intMonat, intTag) Then
+                    dr("TAG_STUNDEN_" & intMonat) = decStunden
+                End If
+            Next
+        Next
+        bgvStunden.RefreshData()
+    End Sub
+
+    ''' <summary>
     ''' Fill_Holiday must run before the loop, because IsHoliday reads listHoliday. An empty year
     ''' gives 0 working days.
     ''' </summary>
