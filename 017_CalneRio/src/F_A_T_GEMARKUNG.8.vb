@@ -15,7 +15,7 @@ Partial Public Class F_A_T_GEMARKUNG
         Dim drRow As DataRow = gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)
         Dim intID As Integer = 0
         If gvGemarkung.FocusedRowHandle < 0 OrElse drRow Is Nothing Then
-            C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
         Else
             intID = CInt(drRow("ID"))
             ucnID.Value = drRow("ID").ToString
@@ -66,7 +66,7 @@ Partial Public Class F_A_T_GEMARKUNG
         EnableButtons(False)
         bbiNeu.Tag = "NEW"
         alDelMapObj = New ArrayList
-        C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
+        JalviVia.C_Layout.ClearGroupBoxControlsValue(gcGemarkungs)
         RefreshWaldbesitzer(0)
 
         ucnID.Value = C_Data.Table(" SELECT CASE WHEN MAX(T_GEMARKUNG.ID) IS NULL THEN 1 ELSE MAX(T_GEMARKUNG.ID)+1 END AS NEW_ID FROM T_GEMARKUNG ").Rows(0)("NEW_ID").ToString
@@ -91,7 +91,7 @@ Partial Public Class F_A_T_GEMARKUNG
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If Not C_Layout.RequiredCheckDX("", gcGemarkungs) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcGemarkungs) Then Exit Sub
 
         ' A pending edit in the owner grid is posted first, so it is saved with the district.
         gvAdrWB.CloseEditor()
@@ -128,7 +128,7 @@ Partial Public Class F_A_T_GEMARKUNG
             intID = CInt(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID"))
         End If
 
-        C_Layout.ExecuteFormatSQL("T_GEMARKUNG", "ID", intID, {
+        LanviVo.C_Layout.ExecuteFormatSQL("T_GEMARKUNG", "ID", intID, {
                                   {"ID", ucnID},
                                   {"ID_ACL_ORG", uchACLOrg},
                                   {"ID_T_NATIONEN", uchNationen},

@@ -134,7 +134,7 @@ Partial Public Class F_A_T_KLST
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Warnung, "", "")
                 uctKurz.Focus()
@@ -168,7 +168,7 @@ Partial Public Class F_A_T_KLST
                 Dim drRow As DataRow = gvKLST.GetDataRow(gvKLST.FocusedRowHandle)
                 intID = CInt(drRow("ID").ToString)
             End If
-            C_Layout.ExecuteFormatSQL("T_KLST", "ID", intID, {
+            LanviVo.C_Layout.ExecuteFormatSQL("T_KLST", "ID", intID, {
                          {"ID", ucnID}, _
                          {"NUMMER", ucnNummer}, _
                          {"KURZ", uctKurz.Value}, _

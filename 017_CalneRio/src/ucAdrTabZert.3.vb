@@ -94,7 +94,7 @@ Partial Public Class ucAdrTabZert
         Dim aRow As DataRow = gvZert.GetDataRow(gvZert.FocusedRowHandle)
 
         If gvZert.FocusedRowHandle < 0 Then
-            C_Layout.ClearGroupBoxControlsValue(gcZerti)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcZerti)
             peZertLogo.EditValue = Nothing
         Else
             uchZertArt.ValueID = aRow("ID_T_ZERT_ART").ToString
