@@ -57,6 +57,27 @@ Partial Public Class F_Auftrag
         Me.Close()
     End Sub
 
+    Private Sub F_Auftrag_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing is refused while the order is still in edit mode.
+        If bbiSpeichern.Enabled Then
+            Call C_MssgBox.Meldung("FE-GL-30", ucMssgBoxTyp.Exclamation, "", "")
+            e.Cancel = True
+            Return
+        End If
+        ExecuteCustomAddon("CLOSE")
+        C_Position.SaveFormDX(Me, {gcInfo, gcAbrechnung, gcHabdaten, gcDef_Stamm, ucEudrData.Grid})
+        ' The record lock is only held for an existing order opened writable.
+        If Not bolReadOnly AndAlso IdAuftragKopf <> 0 Then
+            C_Lock.LockOff("ID_AUFTRAG_KOPF", IdAuftragKopf)
+        End If
+        c_mdi.MDIFormClose(Me.Handle, bolChange, IdAuftragKopf)
+    End Sub
+
+    Private Sub F_Auftrag_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' A new order opens directly in edit mode.
+        If IdAuftragKopf = 0 AndAlso bbiBearbeiten.Enabled Then bbiBearbeiten.PerformClick()
+    End Sub
+
     Private Sub bbiSpeichernClose_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichernClose.ItemClick
         bbiSpeichern.PerformClick()
         'Close nur aufrufen, wenn der Edit/Save Modus verlassen wurde

@@ -182,6 +182,111 @@ Partial Public Class F_BM_SerienAnderung
         Return GetSelectedIDs(True)
     End Function
 
+    Private Sub F_BM_SerienAnderung_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        C_Position.SaveFormDX(Me, New DevExpress.XtraGrid.GridControl() {gcMain})
+    End Sub
+
+    Private Sub bbiClose_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiClose.ItemClick
+        Close()
+    End Sub
+
+    Private Sub bbiAlle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAlle.ItemClick
+        ' Works on the DataTable, so rows hidden by a grid filter are selected too.
+        Dim dt As DataTable = gcMain.DataSource
+        For I As Integer = 0 To dt.Rows.Count - 1
+            dt.Rows(I).Item("AUSWAHL") = True
+        Next
+    End Sub
+
+    Private Sub bbiKeine_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiKeine.ItemClick
+        Dim dt As DataTable = gcMain.DataSource
+        For I As Integer = 0 To dt.Rows.Count - 1
+            dt.Rows(I).Item("AUSWAHL") = False
+        Next
+    End Sub
+
+    Private Sub bbiLoschen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLoschen.ItemClick
+        Dim al As List(Of Integer) = GetSelectedIDs()
+        If al.Count = 0 Then Exit Sub
+        ' c_BM.delete asks the user and refuses notices that are open in their own form.
+        If c_BM.delete(String.Join(",", al), True) Then
+            bolChange = True
+            RefreshGrid()
+        End If
+    End Sub
+
+    Private Sub bbiGesperrtReset_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiGesperrtReset.ItemClick
+        ' Locked rows are the ones to unlock, so they are taken without the locked check.
+        Dim al As List(Of Integer) = GetSelectedIDs(False)
+        If al.Count = 0 OrElse bolReadOnly Then Exit Sub
+        C_Data.ExecuteSQL("UPDATE BM_KOPF SET DATUM_GESPERRT = NULL WHERE ID IN (" & String.Join(",", al) & ")")
+        bolChange = True
+        RefreshGrid()
+    End Sub
+
+    Private Sub bbiOpenBM_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOpenBM.ItemClick
+        If gvMain.FocusedRowHandle >= 0 Then
+            c_mdiRun.RunF_BM(Me, CInt(gvMain.GetFocusedRowCellValue("ID")))
+        End If
+    End Sub
+
+    Private Sub bbiOpenAdr_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOpenAdr.ItemClick
+        If gvMain.FocusedRowHandle >= 0 AndAlso Not IsDBNull(gvMain.GetFocusedRowCellValue("ID_ADR_KU")) Then
+            CalneRio.c_mdiRun.RunF_Adr(Me, CInt(gvMain.GetFocusedRowCellValue("ID_ADR_KU")), "")
+        End If
+    End Sub
+
+    Private Sub bbiOpenVertrag_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOpenVertrag.ItemClick
+        If gvMain.FocusedRowHandle < 0 OrElse IsDBNull(gvMain.GetFocusedRowCellValue("ID_VERTRAG_KOPF")) Then Exit Sub
+        Dim idVertragKopf As Integer = CInt(gvMain.GetFocusedRowCellValue("ID_VERTRAG_KOPF"))
+        ' The form type comes from the category TYP, as in F_BM.
+        Dim tbl = C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM VERTRAG_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = VERTRAG_KOPF.ID_T_KAT_ADRESS WHERE VERTRAG_KOPF.ID = " & idVertragKopf)
+        If tbl.Rows.Count > 0 Then
+            c_mdiRun.RunF_Vertrag(Me, idVertragKopf, "HOLZVERTRAGE_" & tbl.Rows(0).Item("TYP").ToString)
+        End If
+    End Sub
+
+    Private Sub bbiPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
+        C_PrintXtra.DruckPreview(gcMain, Me.Text, 1)
+    End Sub
+
+    Private Sub rpgExport_CaptionButtonClick(sender As Object, e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles rpgExport.CaptionButtonClick
+        pmExport.ShowPopup(MousePosition)
+    End Sub
+
+    Private Sub Export_Click(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiExportToPDF.ItemClick, bbiExportToXLSX.ItemClick, bbiExportToHTML.ItemClick, bbiExportToText.ItemClick, bbiExportToMHT.ItemClick, bbiExportToXlS.ItemClick, bbiExportToRTF.ItemClick
+        c_grid.Export(gcMain, gvMain, e.Item)
+    End Sub
+
+    Private Sub gvMain_BeforeLeaveRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles gvMain.BeforeLeaveRow
+        ' Leaving a row is allowed only while the close button is enabled.
+        e.Allow = bbiClose.Enabled
+    End Sub
+
+    Private Sub gvMain_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles gvMain.PopupMenuShowing
+        Select Case e.MenuType
+            Case DevExpress.XtraGrid.Views.Grid.GridMenuType.Summary
+                ' All footer summary menu items are hidden.
+                With CType(e.Menu, DevExpress.XtraGrid.Menu.GridViewFooterMenu)
+                    For i = 0 To .Items.Count - 1
+                        .Items(i).Visible = False
+                    Next
+                End With
+            Case DevExpress.XtraGrid.Views.Grid.GridMenuType.Column
+                ' The column menu keeps only sorting, format conditions and removing a column.
+                With CType(e.Menu, DevExpress.XtraGrid.Menu.GridViewColumnMenu)
+                    For i = 0 To .Items.Count - 1
+                        Select Case .Items(i).Tag
+                            Case DevExpress.XtraGrid.Localization.GridStringId.MenuColumnSortAscending, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnSortDescending, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnFormatCondition, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnRemoveColumn
+                                .Items(i).Visible = True
+                            Case Else
+                                .Items(i).Visible = False
+                        End Select
+                    Next
+                End With
+        End Select
+    End Sub
+
 
     Private Function GetSelectedIDs(ByVal bolCheckGesperrt As Boolean) As List(Of Integer)
 
