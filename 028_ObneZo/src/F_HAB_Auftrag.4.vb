@@ -289,4 +289,87 @@ Partial Public Class F_HAB_Auftrag
         Me.Close()
     End Sub
 
+    Private Sub F_HAB_Auftrag_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing is refused while edits are neither saved nor cancelled.
+        If Not bbiClose.Enabled Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        C_Position.SaveFormDX(Me, New DevExpress.XtraGrid.GridControl() {gcLosdaten, gcPolterdaten, gcHabdaten, gcKopf})
+    End Sub
+
+    Private Sub gv_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles gvHabdaten.BeforeLeaveRow, gvKopf.BeforeLeaveRow, gvLosdaten.BeforeLeaveRow, gvPolterdaten.BeforeLeaveRow
+        ' Leaving a row is allowed only in view mode.
+        e.Allow = bbiClose.Enabled
+    End Sub
+
+    Private Sub xtcMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles xtcMain.SelectedPageChanged
+        RefreshSelectedTab_Grid()
+    End Sub
+
+    Private Sub tsAuftragPrufung_CheckedChanged(sender As Object, e As ItemClickEventArgs) Handles tsAuftragPrufung.CheckedChanged
+        ' With order checking switched on, the entered codes are checked against the order at once.
+        If tsAuftragPrufung.Checked Then
+            uchBetriebsNr.ValueCheck()
+            uchErlossGruppe.ValueCheck()
+            uchProjekt.ValueCheck()
+            uchObrinoMassnahme.ValueCheck()
+            uchKostentrager.ValueCheck()
+        End If
+    End Sub
+
+    Private Sub gvKopf_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvKopf.FocusedRowChanged
+        If gvKopf.FocusedRowHandle >= 0 Then FillCodes("HAB.ID_HAB_KOPF = 0" & IdHabKopf)
+    End Sub
+
+    Private Sub gvLosdaten_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvLosdaten.FocusedRowChanged
+        If gvLosdaten.FocusedRowHandle >= 0 Then FillCodes("HAB.ID_LOS_KOPF = 0" & CInt(gvLosdaten.GetFocusedRowCellValue("ID")))
+    End Sub
+
+    Private Sub gvPolterdaten_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvPolterdaten.FocusedRowChanged
+        If gvPolterdaten.FocusedRowHandle >= 0 Then FillCodes("HAB.ID_POLTER = 0" & CInt(gvPolterdaten.GetFocusedRowCellValue("ID")))
+    End Sub
+
+    Private Sub gvHabdaten_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvHabdaten.FocusedRowChanged
+        If gvHabdaten.FocusedRowHandle >= 0 Then FillCodes("HAB.ID = 0" & CInt(gvHabdaten.GetFocusedRowCellValue("ID")))
+    End Sub
+
+    Private Sub gv_RowCountChanged(sender As Object, e As EventArgs) Handles gvHabdaten.RowCountChanged, gvLosdaten.RowCountChanged, gvPolterdaten.RowCountChanged
+        ' Keeps the code fields in step when rows are added or removed, while a data row has focus.
+        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = sender
+        If gv.FocusedRowHandle >= 0 Then
+            Select Case gv.Name
+                Case gvHabdaten.Name : gvHabdaten_FocusedRowChanged(gv, Nothing)
+                Case gvLosdaten.Name : gvLosdaten_FocusedRowChanged(gv, Nothing)
+                Case gvPolterdaten.Name : gvPolterdaten_FocusedRowChanged(gv, Nothing)
+            End Select
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the codes stored on the HAB rows of the scope (pWhere as in bbiSpeichern). A code is
+    ''' shown only when every row of the scope carries the same one; otherwise its field is empty.
+    ''' The fields are left alone in edit mode.
+    ''' </summary>
+    Private Sub FillCodes(pWhere As String)
+        If Not bbiClose.Enabled Then Exit Sub
+        Dim tbl As DataTable = C_Data.Table("SELECT " &
+            "CASE WHEN MIN(ID_AUFTRAG_KOPF) = MAX(ID_AUFTRAG_KOPF) AND COUNT(ID_AUFTRAG_KOPF) = COUNT(*) THEN MIN(ID_AUFTRAG_KOPF) END AS ID_AUFTRAG_KOPF, " &
+            "CASE WHEN MIN(ID_OBRINO_KOPF) = MAX(ID_OBRINO_KOPF) AND COUNT(ID_OBRINO_KOPF) = COUNT(*) THEN MIN(ID_OBRINO_KOPF) END AS ID_OBRINO_KOPF, " &
+            "CASE WHEN MIN(ID_T_KLR_BETRIEBSNR) = MAX(ID_T_KLR_BETRIEBSNR) AND COUNT(ID_T_KLR_BETRIEBSNR) = COUNT(*) THEN MIN(ID_T_KLR_BETRIEBSNR) END AS ID_T_KLR_BETRIEBSNR, " &
+            "CASE WHEN MIN(ID_T_KLR_PROJEKT) = MAX(ID_T_KLR_PROJEKT) AND COUNT(ID_T_KLR_PROJEKT) = COUNT(*) THEN MIN(ID_T_KLR_PROJEKT) END AS ID_T_KLR_PROJEKT, " &
+            "CASE WHEN MIN(ID_T_KLR_ERLOESGRUPPE) = MAX(ID_T_KLR_ERLOESGRUPPE) AND COUNT(ID_T_KLR_ERLOESGRUPPE) = COUNT(*) THEN MIN(ID_T_KLR_ERLOESGRUPPE) END AS ID_T_KLR_ERLOESGRUPPE, " &
+            "CASE WHEN MIN(ID_T_KLR_KOSTENTRAEGER) = MAX(ID_T_KLR_KOSTENTRAEGER) AND COUNT(ID_T_KLR_KOSTENTRAEGER) = COUNT(*) THEN MIN(ID_T_KLR_KOSTENTRAEGER) END AS ID_T_KLR_KOSTENTRAEGER " &
+            "FROM HAB WHERE " & pWhere)
+        If tbl.Rows.Count = 0 Then Exit Sub
+        With tbl.Rows(0)
+            uchAuftrag_Kopf.ValueFillByID(.Item("ID_AUFTRAG_KOPF").ToString)
+            uchObrinoMassnahme.ValueFillByID(.Item("ID_OBRINO_KOPF").ToString)
+            uchBetriebsNr.ValueFillByID(.Item("ID_T_KLR_BETRIEBSNR").ToString)
+            uchProjekt.ValueFillByID(.Item("ID_T_KLR_PROJEKT").ToString)
+            uchErlossGruppe.ValueFillByID(.Item("ID_T_KLR_ERLOESGRUPPE").ToString)
+            uchKostentrager.ValueFillByID(.Item("ID_T_KLR_KOSTENTRAEGER").ToString)
+        End With
+    End Sub
+
 End Class
