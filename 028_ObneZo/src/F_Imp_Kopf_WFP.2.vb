@@ -187,6 +187,41 @@ Partial Public Class F_Imp_Kopf_WFP
         C_GridDX.AllMenuInVisible(e)
     End Sub
 
+    Private Sub gcMain_Click(sender As Object, e As EventArgs) Handles gcMain.Click
+
+    End Sub
+
+    Private Sub gvMain_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvMain.CustomDrawCell
+        Select Case e.Column.FieldName
+            Case "FELD_XML", "FELD_WFP"
+                ' DBNull gives "" from ToString, so unset cells are flagged as well as blank ones.
+                If sender.GetRowCellValue(e.RowHandle, e.Column.FieldName).ToString = "" Then
+                    C_GridDX.ErrorCell(e, DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical, C_Loc.MeldungText("FE-GL-10"))
+                End If
+            Case "FIXTEXT"
+                ' The grey colours only show the lock; ShowingEditor enforces it.
+                If sender.GetRowCellValue(e.RowHandle, "FELD_XML").ToString <> "Fixtext" Then
+                    With CType(e.Cell, DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo)
+                        .Appearance.BackColor = currentSkin.Colors.GetColor(DevExpress.Skins.CommonColors.DisabledControl)
+                        .Appearance.ForeColor = currentSkin.Colors.GetColor(DevExpress.Skins.CommonColors.DisabledText)
+                    End With
+                End If
+        End Select
+    End Sub
+
+    Private Sub gvMain_ShowingEditor(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles gvMain.ShowingEditor
+        ' FIXTEXT is editable only while FELD_XML is "Fixtext".
+        If sender.FocusedColumn.FieldName = "FIXTEXT" Then
+            e.Cancel = sender.GetFocusedRowCellValue("FELD_XML").ToString <> "Fixtext"
+        Else
+            e.Cancel = False
+        End If
+    End Sub
+
+    Private Sub uchHabArt_ValueDataSource() Handles uchHabArt.ValueDataSource
+        C_Comm.uchSQL(uchHabArt, "SELECT ID,LANG FROM T_HABART WHERE UNZULASSIG=0 ORDER BY LDNR")
+    End Sub
+
     Private Sub sbAdd_Click(sender As Object, e As EventArgs) Handles sbAdd.Click
         gvMain.AddNewRow()
     End Sub
