@@ -207,6 +207,74 @@ Partial Public Class F_Imp_Zuord_WFP
     Private Sub bbiClose_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiClose.ItemClick
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' The eight mapping grids, each with its imported-code field and its internal-ID field.
+    ''' </summary>
+    Private Function MappingViews() As Object()()
+        Return {New Object() {gvHabArt, "HABART", "ID_T_HABART"}, New Object() {gvHS, "HS", "ID_T_HOLZSORTE"},
+                New Object() {gvHA, "HA", "ID_T_HOLZART"}, New Object() {gvGKL, "GKL", "ID_T_GKL"},
+                New Object() {gvSTKL, "STKL", "ID_T_STKL"}, New Object() {gvNA, "NUTZ", "ID_T_NA"},
+                New Object() {gvKALAMITAET, "KAL", "ID_T_KALAMITAET"}, New Object() {gvRINDE, "ENTR", "ID_T_RINDENKENNZ"}}
+    End Function
+
+    ''' <summary>
+    ''' Every row of all mapping grids must have both the imported code and the internal ID before
+    ''' the profiles are shown; the first empty cell stops with FE-GL-10.
+    ''' </summary>
+    Private Sub bbiModelle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiModelle.ItemClick
+        For Each mv As Object() In MappingViews()
+            Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = mv(0)
+            gv.CloseEditor()
+            For i = 0 To gv.RowCount - 1
+                Dim rowhandle As Integer = gv.GetRowHandle(i)
+                If gv.GetRowCellValue(rowhandle, mv(1)).ToString = "" OrElse gv.GetRowCellValue(rowhandle, mv(2)).ToString = "" Then
+                    LanviVo.C_MssgBox.Meldung("FE-GL-10", LanviVo.ucMssgBoxTyp.Critical, "", "")
+                    Return
+                End If
+            Next
+        Next
+        Modelle_Show()
+    End Sub
+
+    Private Sub gv_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles gvHabArt.PopupMenuShowing, gvHS.PopupMenuShowing, gvHA.PopupMenuShowing, gvGKL.PopupMenuShowing, gvSTKL.PopupMenuShowing, gvNA.PopupMenuShowing, gvKALAMITAET.PopupMenuShowing, gvRINDE.PopupMenuShowing
+        C_GridDX.AllMenuInVisible(e)
+    End Sub
+
+    ''' <summary>
+    ''' Any empty cell is marked with the FE-GL-10 message that the models check uses.
+    ''' </summary>
+    Private Sub gv_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvHabArt.CustomDrawCell, gvHS.CustomDrawCell, gvHA.CustomDrawCell, gvGKL.CustomDrawCell, gvSTKL.CustomDrawCell, gvNA.CustomDrawCell, gvKALAMITAET.CustomDrawCell, gvRINDE.CustomDrawCell
+        If sender.GetRowCellValue(e.RowHandle, e.Column.FieldName).ToString = "" Then
+            C_GridDX.ErrorCell(e, DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical, C_Loc.MeldungText("FE-GL-10"))
+        End If
+    End Sub
+
+    Private Sub sbAdd_Click(sender As Object, e As EventArgs) Handles sbAddHabArt.Click, sbAddHS.Click, sbAddHA.Click, sbAddGKL.Click, sbAddSTKL.Click, sbAddNA.Click, sbAddKALAMITAET.Click, sbAddRINDE.Click
+        MappingView(sender).AddNewRow()
+    End Sub
+
+    Private Sub sbDel_Click(sender As Object, e As EventArgs) Handles sbDelHabArt.Click, sbDelHS.Click, sbDelHA.Click, sbDelGKL.Click, sbDelSTKL.Click, sbDelNA.Click, sbDelKALAMITAET.Click, sbDelRINDE.Click
+        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = MappingView(sender)
+        ' Only real data rows are deleted, not the new-item row.
+        If gv.FocusedRowHandle >= 0 Then
+            gv.DeleteRow(gv.FocusedRowHandle)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The grid a button belongs to: sbAddGKL and sbDelGKL both give gvGKL.
+    ''' </summary>
+    Private Function MappingView(pButton As Object) As DevExpress.XtraGrid.Views.Grid.GridView
+        If pButton Is sbAddHabArt OrElse pButton Is sbDelHabArt Then Return gvHabArt
+        If pButton Is sbAddHS OrElse pButton Is sbDelHS Then Return gvHS
+        If pButton Is sbAddHA OrElse pButton Is sbDelHA Then Return gvHA
+        If pButton Is sbAddGKL OrElse pButton Is sbDelGKL Then Return gvGKL
+        If pButton Is sbAddSTKL OrElse pButton Is sbDelSTKL Then Return gvSTKL
+        If pButton Is sbAddNA OrElse pButton Is sbDelNA Then Return gvNA
+        If pButton Is sbAddKALAMITAET OrElse pButton Is sbDelKALAMITAET Then Return gvKALAMITAET
+        Return gvRINDE
+    End Function
 #End Region
 #Region "Models"
 
