@@ -51,6 +51,22 @@ Partial Public Class F_Import_WFP
         End If
 
     End Sub
+    Private Sub gcHAB_Click(sender As Object, e As EventArgs) Handles gcHAB.Click
+
+    End Sub
+
+    Private Sub gvHAB_CustomDrawCell(sender As Object, e As RowCellCustomDrawEventArgs) Handles gvHAB.CustomDrawCell
+        ' Lists this file was already imported into (IS_IMP = 1) are shown light green.
+        If e.RowHandle >= 0 AndAlso sender.GetRowCellValue(e.RowHandle, "IS_IMP").ToString() = "1" Then
+            DirectCast(e.Cell, GridCellInfo).Appearance.BackColor = Color.LightGreen
+        End If
+    End Sub
+
+    Private Sub gvImpFile_HiddenEditor(sender As Object, e As EventArgs) Handles gvImpFile.HiddenEditor
+        ' Focus moves to the lists grid each time the file grid's editor closes.
+        gvHAB.Focus()
+    End Sub
+
     Private Sub bbiZuordnung_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiZuordnungHabDaten.ItemClick
         Dim ModelID As Integer
         ' The model ID is read from the sub item's Name. A non-numeric name falls back to 0.

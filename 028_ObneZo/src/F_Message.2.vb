@@ -96,6 +96,24 @@ Partial Public Class F_Message
 
     End Sub
 
+    Private Sub xtcMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles xtcMain.SelectedPageChanged
+        EnableButtons()
+    End Sub
+
+    Private Sub gvInbox_RowStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles gvInbox.RowStyle
+        ' Messages the user has not read yet (no DATUM_READ) are shown in bold.
+        If e.RowHandle >= 0 AndAlso IsDBNull(gvInbox.GetRowCellValue(e.RowHandle, "DATUM_READ")) Then
+            e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+        End If
+    End Sub
+
+    Private Sub gvInbox_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvInbox.CustomDrawCell
+        ' A message whose task is finished (DATUM_FINISH set) is shown greyed out.
+        If e.RowHandle >= 0 AndAlso Not IsDBNull(gvInbox.GetRowCellValue(e.RowHandle, "DATUM_FINISH")) Then
+            e.Appearance.ForeColor = Color.Gray
+        End If
+    End Sub
+
     Private Sub EnableButtons()
         ' Delete only applies to sent messages and Reply only to received ones, so each button is
         ' shown only on its own tab.
