@@ -243,6 +243,46 @@ Partial Public Class F_RechJournal
         RefreshGrid(IDRechKopf, iDRechZahlung)
     End Sub
 
+    Private Sub Filter_CheckedChanged(sender As Object, e As ItemClickEventArgs) Handles btsiAusRechnung.CheckedChanged, btsiAuszahlungFBG.CheckedChanged, bsiAusfuhrungsdatum.CheckedChanged
+        ' The switches change the query, so the grid is reloaded and focus returns to the current
+        ' invoice and payment.
+        If bolLoad Then Exit Sub
+        Dim IDRechKopf As Integer
+        Dim iDRechZahlung As Integer
+        If Not IsNothing(focusedGv) Then
+            IDRechKopf = focusedGv.GetFocusedRowCellValue("ID_RECH_KOPF")
+            iDRechZahlung = focusedGv.GetFocusedRowCellValue("ID")
+        Else
+            IDRechKopf = gvJournal.GetFocusedRowCellValue("ID_RECH_KOPF")
+        End If
+        RefreshGrid(IDRechKopf, iDRechZahlung)
+    End Sub
+
+    Private Sub gvJournal_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvJournal.FocusedRowChanged
+        ' The buttons follow the focused invoice, but edit mode is kept.
+        If bbiClose.Enabled Then EnableButtons(True)
+    End Sub
+
+    Private Function FocusedRechKopf() As Integer
+        If Not IsNothing(focusedGv) AndAlso focusedGv.FocusedRowHandle >= 0 Then Return CInt("0" & focusedGv.GetFocusedRowCellValue("ID_RECH_KOPF").ToString)
+        If gvJournal.FocusedRowHandle >= 0 Then Return CInt("0" & gvJournal.GetFocusedRowCellValue("ID_RECH_KOPF").ToString)
+        Return 0
+    End Function
+
+    Private Sub bbiOpenRechnung_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiOpenRechnung.ItemClick
+        Dim idRechKopf As Integer = FocusedRechKopf()
+        If idRechKopf = 0 Then Exit Sub
+        Dim dt As DataTable = C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM RECH_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = RECH_KOPF.ID_T_KAT_ADRESS WHERE RECH_KOPF.ID = " & idRechKopf)
+        If dt.Rows.Count > 0 Then c_mdiRun.RunF_Rech(Me, idRechKopf, "RECHFA_" & dt.Rows(0)(0).ToString)
+    End Sub
+
+    Private Sub bbiAdr_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAdr.ItemClick
+        Dim idRechKopf As Integer = FocusedRechKopf()
+        If idRechKopf = 0 Then Exit Sub
+        Dim dt As DataTable = C_Data.Table("SELECT ID_ADR_KU FROM RECH_KOPF WHERE ID = " & idRechKopf)
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then CalneRio.c_mdiRun.RunF_Adr(Me, CInt(dt.Rows(0)(0)), "")
+    End Sub
+
     ''' <summary>
     ''' While saving is possible, the tree keeps its focus so that the pending edit is not left
     ''' behind.
