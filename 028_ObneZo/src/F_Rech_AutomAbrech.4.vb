@@ -321,6 +321,52 @@ Partial Public Class F_Rech_AutomAbrech
         End If
     End Sub
 
+    Private Sub bbiOpenRech_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiOpenRech.ItemClick
+        If gvMain.FocusedRowHandle >= 0 AndAlso gvAbr.FocusedRowHandle >= 0 Then
+            ' The form key is "RECHFA_" plus the recipient's TYP, as in bbiBearbeiten.
+            c_mdiRun.RunF_Rech(Me, gvMain.GetFocusedRowCellValue("ID"), "RECHFA_" & C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = " & gvAbr.GetFocusedRowCellValue("ID")).Rows(0)(0).ToString)
+        End If
+    End Sub
+
+    Private Sub bbiOpenAdr_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiOpenAdr.ItemClick
+        If gvMain.FocusedRowHandle < 0 Then Exit Sub
+        Dim dt As DataTable = C_Data.Table("SELECT ID_ADR_KU FROM RECH_KOPF WHERE ID = " & CInt(gvMain.GetFocusedRowCellValue("ID")))
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then CalneRio.c_mdiRun.RunF_Adr(Me, CInt(dt.Rows(0)(0)), "")
+    End Sub
+
+    Private Sub bbiOpenVertrag_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiOpenVertrag.ItemClick
+        If gvMain.FocusedRowHandle < 0 Then Exit Sub
+        ' The contract form type comes from the contract's category TYP, e.g. "HOLZVERTRAGE_K".
+        Dim dt As DataTable = C_Data.Table("SELECT VERTRAG_KOPF.ID, T_KAT_ADRESS.TYP FROM RECH_KOPF INNER JOIN VERTRAG_KOPF ON VERTRAG_KOPF.ID = RECH_KOPF.ID_VERTRAG_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = VERTRAG_KOPF.ID_T_KAT_ADRESS WHERE RECH_KOPF.ID = " & CInt(gvMain.GetFocusedRowCellValue("ID")))
+        If dt.Rows.Count > 0 Then c_mdiRun.RunF_Vertrag(Me, CInt(dt.Rows(0)("ID")), "HOLZVERTRAGE_" & dt.Rows(0)("TYP").ToString)
+    End Sub
+
+    Private Sub bbiVersandMailDruck_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiVersandMailDruck.ItemClick, bbiVersandMailDruckBckg.ItemClick
+        Dim strIDs As String = getSelectedIDs()
+        If strIDs = "" Then
+            C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.Critical, "", "")
+            Exit Sub
+        End If
+        ' The background variant is chosen by which of the two buttons was clicked.
+        Call New C_VersandMail(Me).AddDataForSend(strIDs, "F_Rech", e.Item Is bbiVersandMailDruckBckg)
+    End Sub
+
+    Private Sub gvAbr_SelectionChanged(sender As Object, e As DevExpress.Data.SelectionChangedEventArgs) Handles gvAbr.SelectionChanged
+        ' With several billing lists selected the invoice grid shows all of them; a single one is
+        ' handled by gvAbr_FocusedRowChanged.
+        If gvAbr.SelectedRowsCount > 1 Then RefreshGrid()
+        EnableButtons()
+    End Sub
+
+    Private Sub bbiAlleKreise_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAlleKreise.ItemClick
+        gvAbr.SelectAll()
+    End Sub
+
+    Private Sub btsiWB_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btsiWB.ItemClick
+        ' The switch changes the invoice query (forest owner column), so the grid is reloaded.
+        RefreshGrid()
+    End Sub
+
     Private Sub gvRechWaren_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles gvMain.BeforeLeaveRow
         ' Leaving an invoice row is allowed only while the close button is enabled.
         e.Allow = bbiClose.Enabled
