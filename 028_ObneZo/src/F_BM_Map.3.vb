@@ -63,6 +63,40 @@ Partial Public Class F_BM_Map
         End If
 
     End Sub
+    Private Sub bbiClose_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiClose.ItemClick
+        Close()
+    End Sub
+
+    Private Sub F_BM_Map_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        LanviVo.C_Position.SaveFormDX(Me)
+    End Sub
+
+    Private Sub bbiZwischenablage_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiZwischenablage.ItemClick
+        Try
+            Clipboard.SetImage(MapControl.ToImage())
+            LanviVo.C_MssgBox.Meldung("IN-GM-09", LanviVo.ucMssgBoxTyp.Information, "", "")
+        Catch ex As Exception
+            LanviVo.C_MssgBox.Meldung("FE-GL-37{" + ex.Message + "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
+        End Try
+    End Sub
+
+    Private Sub bbiExportMap_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiExportMap.ItemClick
+        Try
+            Using File As New SaveFileDialog
+                File.Filter = "Bitmap|*.bmp|Jpeg|*.jpg|PNG|*.png"
+                File.FileName = "Polter Karte"
+                ' ToImage can return Nothing; then no file dialog is shown.
+                Dim map = MapControl.ToImage
+                If map IsNot Nothing AndAlso File.ShowDialog() = DialogResult.OK Then
+                    map.Save(File.FileName)
+                    LanviVo.C_MssgBox.Meldung("IN-GM-04{" + File.FileName + "}", LanviVo.ucMssgBoxTyp.Information, "", "")
+                End If
+            End Using
+        Catch ex As Exception
+            LanviVo.C_MssgBox.Meldung("FE-GM-01{" & vbNewLine & ex.Message + "}", LanviVo.ucMssgBoxTyp.Critical, "", "")
+        End Try
+    End Sub
+
     Private Sub btsHidePolterInfo_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btsHidePolterInfo.ItemClick
         For j = 0 To olPOI.Markers.Count - 1
             ' Only info markers change; other markers keep their tooltip mode.

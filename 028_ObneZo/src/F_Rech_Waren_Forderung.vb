@@ -65,4 +65,8 @@ Partial Public Class F_Rech_Waren_Forderung
         InitializeComponent()
     End Sub
 
+    Private Sub F_Rech_Waren_Forderung_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        LanviVo.C_Position.SaveFormDX(Me)
+    End Sub
+
 End Class
