@@ -246,6 +246,27 @@ Partial Public Class F_BM_SerienAnderung
         End If
     End Sub
 
+    Private Sub bbiSyncNL_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSyncNL.ItemClick
+        Dim al As List(Of Integer) = GetSelectedIDs(False)
+        If al.Count = 0 Then Exit Sub
+        Dim clNL As New C_NetLogistik(Me)
+        ' Syncing happens only with a valid connection, as in F_BM.
+        If clNL.ValidConnection Then
+            For Each id As Integer In al
+                clNL.SyncBereitstellung(id)
+            Next
+        End If
+    End Sub
+
+    Private Sub bbiExportEldat_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiExportEldat.ItemClick
+        Dim al As List(Of Integer) = GetSelectedIDs(False)
+        ' One export file per selected notice, as F_BM writes it for one.
+        For Each id As Integer In al
+            Dim _fn As String = New C_EldatExport(id).Create_Holzbereitstellung
+            If IO.File.Exists(_fn) Then C_MssgBox.Meldung("IN-G1-11{" + _fn + "}")
+        Next
+    End Sub
+
     Private Sub bbiPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
         C_PrintXtra.DruckPreview(gcMain, Me.Text, 1)
     End Sub
