@@ -228,7 +228,7 @@ Partial Public Class F_Imp_Zuord_WFP
             gv.CloseEditor()
             For i = 0 To gv.RowCount - 1
                 Dim rowhandle As Integer = gv.GetRowHandle(i)
-                If gv.GetRowCellValue(rowhandle, mv(1)).ToString = "" OrElse gv.GetRowCellValue(rowhandle, mv(2)).ToString = "" Then
+                If gv.GetRowCellValue(rowhandle, CStr(mv(1))).ToString = "" OrElse gv.GetRowCellValue(rowhandle, CStr(mv(2))).ToString = "" Then
                     LanviVo.C_MssgBox.Meldung("FE-GL-10", LanviVo.ucMssgBoxTyp.Critical, "", "")
                     Return
                 End If
