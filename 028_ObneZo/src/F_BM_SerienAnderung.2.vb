@@ -267,6 +267,22 @@ Partial Public Class F_BM_SerienAnderung
         Next
     End Sub
 
+    Private Sub bbiZusText_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiZusText1.ItemClick, bbiZusText2.ItemClick
+        ' The additional text 1 or 2 is edited once for all selected notices, as in F_Rech_AutomAbrech.
+        Dim lst As List(Of Integer) = GetSelectedIDs()
+        If lst.Count = 0 Then Exit Sub
+        Dim ucZusTextRTF_edit As New ucZusTextRTF_edit
+        With ucZusTextRTF_edit
+            .IDs = New ArrayList(lst)
+            .Run(0, "BM_KOPF", If(e.Item Is bbiZusText2, 2, 1), False, True)
+        End With
+        Dim Coll As Collection = C_Loc.LoadColString(0, "836")
+        ShowUserControlForm(ucZusTextRTF_edit, Coll("836") & StrDup(10, " ") & Text, True)
+        ucZusTextRTF_edit.Dispose()
+        bolChange = True
+        RefreshGrid()
+    End Sub
+
     Private Sub bbiPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
         C_PrintXtra.DruckPreview(gcMain, Me.Text, 1)
     End Sub

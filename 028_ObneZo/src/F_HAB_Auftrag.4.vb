@@ -289,6 +289,16 @@ Partial Public Class F_HAB_Auftrag
         Me.Close()
     End Sub
 
+    Private Sub bbiHabAuftragCheck_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiHabAuftragCheck.ItemClick
+        ' Opens the order check of this record; changes made there reload the selected tab.
+        Dim frm As New F_HAB_AuftragPrufung
+        If frm.Run(IdHabKopf, bolReadOnly) Then
+            bolChange = True
+            RefreshSelectedTab_Grid()
+        End If
+        frm.Dispose()
+    End Sub
+
     Private Sub F_HAB_Auftrag_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while edits are neither saved nor cancelled.
         If Not bbiClose.Enabled Then
