@@ -37,8 +37,8 @@ Namespace JalreVik
 #Region "passerelle"
 
         Shared Sub New()
-            JaldeRio.C_JalreVikDLL.ID_USER = C_SharedData.ID_User
-            JaldeRio.C_JalreVikDLL.ID_ACL = C_SharedData.ID_ACL
+            JaldeRio.C_ObneZoGenDLL.ID_USER = C_SharedData.ID_User
+            JaldeRio.C_ObneZoGenDLL.ID_ACL = C_SharedData.ID_ACL
             ' Read once, in the shared constructor, so a change to DEMO_GENERATOR_USE only takes
             ' effect after the process restarts.
             _useNewGenerator = (C_Optionen.GetNumber("DEMO_GENERATOR_USE") = 1)
@@ -106,15 +106,15 @@ Namespace JalreVik
 
             ' The context is refreshed on every lookup, not only in the shared constructor. The
             ' registry then builds with the current user, ACL and language.
-            JaldeRio.C_JalreVikDLL.ID_USER = C_SharedData.ID_User
-            JaldeRio.C_JalreVikDLL.ID_ACL = C_SharedData.ID_ACL
-            JaldeRio.C_JalreVikDLL.Language = C_Loc.Language
+            JaldeRio.C_ObneZoGenDLL.ID_USER = C_SharedData.ID_User
+            JaldeRio.C_ObneZoGenDLL.ID_ACL = C_SharedData.ID_ACL
+            JaldeRio.C_ObneZoGenDLL.Language = C_Loc.Language
             Return JaldeRio.GenModuleRegistry.GetModule(pGenTag, pNodeTag)
         End Function
         Public Shared Function CheckGeneratorColumns(pGenTag As String, Optional pNodeTag As String = Nothing) As List(Of String)
-            JaldeRio.C_JalreVikDLL.ID_USER = C_SharedData.ID_User
-            JaldeRio.C_JalreVikDLL.ID_ACL = C_SharedData.ID_ACL
-            JaldeRio.C_JalreVikDLL.Language = C_Loc.Language
+            JaldeRio.C_ObneZoGenDLL.ID_USER = C_SharedData.ID_User
+            JaldeRio.C_ObneZoGenDLL.ID_ACL = C_SharedData.ID_ACL
+            JaldeRio.C_ObneZoGenDLL.Language = C_Loc.Language
             Dim lOutput As New List(Of String)
             ' Uncached, so the check sees a fresh build rather than a module that may already be
             ' in use.

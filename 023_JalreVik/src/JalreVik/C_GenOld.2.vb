@@ -1,11 +1,10 @@
 Imports DorlaVex.C_Data
 Imports MidetorLocCore
 Imports DevExpress.XtraGrid
-Namespace JalreVik
+Namespace WfpNGgen
 Partial Public Class C_GenOld
 
 
-    Public Const alHabZert_ColumnID As Integer = 98900
 
     Protected Shared Sub LoadAlHabZert()
 

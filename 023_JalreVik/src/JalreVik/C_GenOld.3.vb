@@ -1,19 +1,16 @@
 Imports DorlaVex.C_Data
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports JaldeRio.C_GenCom
 Imports JalreVik.C_GenOld_Table
 Imports MidetorLocCore
 Imports LanreTo
 
-Namespace JalreVik
+Namespace WfpNGgen
 Partial Public Class C_GenOld
 
 #Region " Spalten "
 
-    Public Const alAuftrag_ColumnID As Integer = 300000
-    Public Const alAdrKat_FieldCount As Integer = 1000
 
-    Private Shared _LoadAlAuftragTypIZ As String
 
     Protected Shared Sub LoadAlAuftrag(ByVal _typIZ As String)
         ' The list is reused only when the document type matches and it already has entries; a

@@ -3,10 +3,10 @@ Imports LanviVo.C_Comm
 Imports CalbeTra.C_CommGl
 Imports JalviVia.C_CommGlDx
 Imports DorlaVex.C_Data
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports LanreTo.C_CommBase
 
-Namespace JalreVik
+Namespace WfpNGgen
     Partial Public Class C_GenOld
         ''' <summary>
         ''' Registers the invoice columns of every active invoice category in alRech. bolWaren adds

@@ -2,13 +2,12 @@ Imports CalbeTra.C_Global
 Imports DorlaVex
 Imports DorlaVex.C_Data
 Imports MidetorLocCore
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
-Namespace JalreVik
+Namespace WfpNGgen
 Partial Public Class C_GenOld
 #Region " AlLieferschein "
     
-    Public Const alLieferschein_ColumnID As Integer = 700000
     
     Protected Shared Sub LoadAlLieferschein()
         Dim col As Microsoft.VisualBasic.Collection = C_Loc.LoadColString(0, "728,724,723,729,726", "")

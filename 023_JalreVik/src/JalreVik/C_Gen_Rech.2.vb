@@ -1,4 +1,4 @@
-Namespace JalreVik
+Namespace WfpNGgen
 Partial Public Class C_Gen_Rech
     Inherits C_GenOld
 

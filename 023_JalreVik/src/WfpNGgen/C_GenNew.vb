@@ -21,7 +21,7 @@ Public Class C_GenNew
         ' first and the preview ids after them.
         Dim lTotList As List(Of Integer) = idList.Union(idPrevList).ToList()
 
-        Dim xmpGen As JaldeRio.GenModule = JaldeRio.C_Gen.getGeneratorByNodeTag(pNodeTag)
+        Dim xmpGen As JaldeRio.GenModule = JalreVik.C_Gen.getGeneratorByNodeTag(pNodeTag)
 
         ' With nothing chosen, FREIOBJEKTE falls back to all visible generator columns except ID
         ' 0; any other node loads nothing.
@@ -144,7 +144,7 @@ Public Class C_GenNew
         End If
     End Function
     Private Shared Function GenerateSQL(pNodeTag As String, pSelectedColIds As List(Of Integer), pGroupData As Boolean, pStrFrom As String, pStrWhere As String, pIstIZ As Boolean, pSelFieldIdIZ As Integer) As (sqlText As String, orderColIds As System.Collections.Generic.IReadOnlyList(Of Integer))
-        Dim xmpGen As JaldeRio.GenModule = JaldeRio.C_Gen.getGeneratorByNodeTag(pNodeTag)
+        Dim xmpGen As JaldeRio.GenModule = JalreVik.C_Gen.getGeneratorByNodeTag(pNodeTag)
 
         ' The main FROM and WHERE are used only when both are empty; if only one is given, the
         ' other stays empty.

@@ -318,7 +318,7 @@ Partial Public Class C_GenOld
         Dim itemsSearch As List(Of MyList) = pComboBox.Items.Cast(Of MyList)().ToList()
         Dim freiCol As MyList
         If itemsSearch.Count > 0 Then
-            freiCol = itemsSearch.[Select](Function(col) col).Where(Function(col) col.IdColumn = pIdColumn).FirstOrDefault
+            freiCol = itemsSearch.[Select](Function(col) col).Where(Function(col) col.ID = pIdColumn).FirstOrDefault
             If freiCol IsNot Nothing Then
                 Dim strColName As String = freiCol.Name
                 Dim strColParent As String = Trim(freiCol.TagParent)

@@ -127,9 +127,9 @@ Partial Public Class C_GenOld
                 ElseIf Left(pNodeTag, 12) = "LAGER_GRUPPE" Then
                     ' For tags starting with LAGER_GRUPPE, the column string comes from
                     ' C_Gen_Lager instead of a fixed list here.
-                    mColString = C_Gen_Lager.SetDefaultColumn()
+                    mColString = Join(GenModuleOf("LAGER", pNodeTag).GetDefaultColumnIds(pNodeTag).Select(Function(i) CStr(i)).ToArray(), ";")
                 ElseIf Left(pNodeTag, 16) = "HOLZLAGER_GRUPPE" Then
-                    mColString = C_Gen_HolzLager.SetDefaultColumn()
+                    mColString = Join(GenModuleOf("HOLZLAGER", pNodeTag).GetDefaultColumnIds(pNodeTag).Select(Function(i) CStr(i)).ToArray(), ";")
                 End If
         End Select
 

@@ -27,53 +27,53 @@ Partial Public Class C_GenOld
                 Addlv(pArrComboByRef, 5, arr_Col("2664"))
                 Addlv(pArrComboByRef, 6, arr_Col("2665"))
             Case "SOLLSTUNDEN"
-                C_Gen_SollStunden.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "LOSVORGABE"
-                C_Gen_LosVorgabe.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "LEIST_FOERDER"
-                C_Gen_Foerderung.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "BER_MEL", "BER_MEL_VORLAGE", "TA_BM"
-                C_Gen_BRIRIVO_SIN.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "ANLIEFERBESTAETIGUNG", "ANLIEFERBESTAETIGUNG_VORLAGE", "TA_DC"
-                C_Gen_BRIRIVO_DC.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "TRANS_AUF", "TRANS_AUF_VORLAGE"
-                C_Gen_BRIRIVO_TO.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "ANNAHMESCHEIN", "ANNAHMESCHEIN_VORLAGE"
-                C_Gen_BRIRIVO_AN.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "CIM"
-                C_Gen_CIM.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "LIEFERSCHEIN", "LIEFERSCHEIN_VORLAGE", "LFS_RECH_WAREN"
-                C_Gen_BRIRIVO_TDN.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "BM"
-                C_Gen_BM.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "OBRINO_HOLZEINSCHLAG", "OBRINO_PFLEGE", "OBRINO_PFLANZUNG", "OBRINO_KAEFER", "OBRINO_SONSTIGES"
-                C_Gen_PlanOBRINO.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "FBW_BETRIEB"
-                C_Gen_PlanFBW.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "EUDR"
-                C_Gen_EUDR.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "VERSAND_MAIL_NO", "VERSAND_MAIL_YES",
                  "VERSAND_DRUCK_NO", "VERSAND_DRUCK_YES", "VERSAND_INTERN_NO", "VERSAND_INTERN_YES"
-                C_Gen_Mailversand.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "KIZ"
-                C_Gen_KLR.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "AUFTRAGE"
-                C_Gen_Auftrag.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "BELEGE", "BIZ"
-                C_Gen_BELEG.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "WARENKATALOG"
-                C_Gen_WarenKatalog.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "ZEITERFASSUNG", "ZIZ"
-                C_Gen_ZeitErfassung.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "MASCHINENBUCH"
-                C_Gen_Maschienen.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "WALDPFLEGEVERTRAGE", "WPV_PLAN_AUSWERTUNG", "WPV_LNW_AUSWERTUNG"
-                C_Gen_WPV.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "STEH", "SIZ", "ANDERUNG_STEH", "ANDERUNG2_STEH"
-                C_Gen_Steh.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
                 #Region "Users"
             Case "PERSRECHTE"
-                C_Gen_Users.ComboTypArr(pArrComboByRef, pNodeTag)
+                GenComboTypArr(pArrComboByRef, pNodeTag)
             Case "STEHIMPAPR", "IMPELDAT", "IMPORTFHP", "IMPORTNGDATEI", "IMPORTWFP", "IMPORTCIM", "IMPORTVERTRAG"
                 Dim arr_Col As Dictionary(Of String, StringsColumn) = LoadGeneratorColString(pNodeTag, 2, "1378,1379,1380,1381")
                 Addlv(pArrComboByRef, 1, New StringsColumn("ID"))
@@ -122,19 +122,19 @@ Partial Public Class C_GenOld
                 ' the whole tag when it is shorter than the count, so short tags fail the test
                 ' without raising an error.
                 If Left(pNodeTag, 3) = "ADR" Or pNodeTag = "AIZ" Or pNodeTag = "MITARBEIT_MONATRAP" Then
-                    C_Gen_ADR.ComboTypArr(pArrComboByRef, pNodeTag)
+                    GenComboTypArr(pArrComboByRef, pNodeTag)
                 ElseIf Left(pNodeTag, 9) = "ANGEBOTFA" Then
-                    C_Gen_Angebot.ComboTypArr(pArrComboByRef, pNodeTag)
+                    GenComboTypArr(pArrComboByRef, pNodeTag)
                 ElseIf Left(pNodeTag, 10) = "HAB_KOMBI_" Or pNodeTag = "HAB" Or pNodeTag = "HIZ" Or pNodeTag = "ABSCHLAG" Or
                     pNodeTag = "LAGER_HDS" Or pNodeTag = "RECH_HDS" Or pNodeTag = "AUFTRAG_HDS" Or pNodeTag = "BM_HDS" Or pNodeTag = "ANDERUNG_HDS" Or
                     pNodeTag = "ANGEBOT_HDS" Or pNodeTag = "ABRECHNUNG" Then
                     ' pLanguage is passed on only to this generator and the RECHFA one; the other
                     ' generators ignore it.
-                    C_Gen_HAB.ComboTypArr(pArrComboByRef, pNodeTag, pLanguage)
+                    GenComboTypArr(pArrComboByRef, pNodeTag, pLanguage)
                 ElseIf Left(pNodeTag, 6) = "RECHFA" Or pNodeTag = "VIZ" Then
                     C_Gen_Rech.ComboTypArr(pArrComboByRef, pNodeTag, pLanguage)
                 ElseIf Left(pNodeTag, 12) = "HOLZVERTRAGE" Or pNodeTag = "VERTRAGFADOC" Or pNodeTag = "KVIZ" Or pNodeTag = "TA_VERTRAG" Or pNodeTag = "VERTRAG_AUSWAHL" Then
-                    C_Gen_VERTRAG.ComboTypArr(pArrComboByRef, pNodeTag)
+                    GenComboTypArr(pArrComboByRef, pNodeTag)
                 ElseIf Left(pNodeTag, 11) = "FREIOBJEKTE" Then
                     ' Mid(pNodeTag, 13) skips the 11-character prefix and one separator, so
                     ' "FREIOBJEKTE_ABC" looks up the table "ABC". Single quotes are doubled so the
@@ -149,9 +149,9 @@ Partial Public Class C_GenOld
                     Next
                     Tbl = Nothing
                 ElseIf Left(pNodeTag, 12) = "LAGER_GRUPPE" Then
-                    C_Gen_Lager.ComboTypArr(pArrComboByRef, pNodeTag)
+                    GenComboTypArr(pArrComboByRef, pNodeTag)
                 ElseIf Left(pNodeTag, 16) = "HOLZLAGER_GRUPPE" Then
-                    C_Gen_HolzLager.ComboTypArr(pArrComboByRef, pNodeTag)
+                    GenComboTypArr(pArrComboByRef, pNodeTag)
                 Else
                     ' Any unknown tag gets 306 placeholder columns, numbered 1 to 306. Each label
                     ' is one below its column number, so column 1 reads "Number of row is0".

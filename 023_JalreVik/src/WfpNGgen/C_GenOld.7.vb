@@ -22,15 +22,15 @@ Partial Public Class C_GenOld
 
         Select Case UCase(pTyp)
             Case "LAGER"
-                strColumn = C_Gen_Lager.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "HOLZLAGER"
-                strColumn = C_Gen_HolzLager.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "SOLLSTUNDEN"
-                strColumn = C_Gen_SollStunden.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "FORD"
-                strColumn = C_Gen_Foerderung.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "LOSVO"
-                strColumn = C_Gen_LosVorgabe.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "REPORT_ADDONS"
                 Select Case pId
                     Case 1
@@ -46,31 +46,31 @@ Partial Public Class C_GenOld
                 End Select
 
             Case "BER_MEL"
-                strColumn = C_Gen_BRIRIVO_SIN.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "ANLIEFERUNG"
-                strColumn = C_Gen_BRIRIVO_DC.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "TRANS_AUF"
-                strColumn = C_Gen_BRIRIVO_TO.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "LIEFERSCHEIN"
-                strColumn = C_Gen_BRIRIVO_TDN.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "ANNAHMESCHEIN"
-                strColumn = C_Gen_BRIRIVO_AN.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "CIM"
-                strColumn = C_Gen_CIM.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "KLR"
-                strColumn = C_Gen_KLR.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "KK"
-                strColumn = C_Gen_KleineKunde.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "BM"
-                strColumn = C_Gen_BM.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "PLAN_FBW"
-                strColumn = C_Gen_PlanFBW.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "PLAN_OBRINO"
-                strColumn = C_Gen_PlanOBRINO.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "EUDR"
-                strColumn = C_Gen_EUDR.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "VERSAND_MAIL"
-                strColumn = C_Gen_Mailversand.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
 
 
             ' These table types share the same three columns under the alias T.
@@ -99,15 +99,15 @@ Partial Public Class C_GenOld
                 End Select
 
             Case "AUFTRAG"
-                strColumn = C_Gen_Auftrag.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "BELEG"
-                strColumn = C_Gen_BELEG.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "WAREN"
-                strColumn = C_Gen_WarenKatalog.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "ZEIT"
-                strColumn = C_Gen_ZeitErfassung.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "MASCHINENBUCH"
-                strColumn = C_Gen_Maschienen.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
 
 
             ' Matches the type but assigns nothing, so every id returns an empty string.
@@ -162,21 +162,21 @@ Partial Public Class C_GenOld
 
 
             Case "STEH"
-                strColumn = C_Gen_Steh.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "VERTRAG"
-                strColumn = C_Gen_VERTRAG.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "ANGEBOT"
-                strColumn = C_Gen_Angebot.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "RECH"
                 strColumn = C_Gen_Rech.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "HAB"
-                strColumn = C_Gen_HAB.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "ADR"
-                strColumn = C_Gen_ADR.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "USERS"
-                strColumn = C_Gen_Users.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
             Case "WPV_KOPF"
-                strColumn = C_Gen_WPV.GetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
+                strColumn = GenGetColumn(pTyp, pId, pAgregate, pInGroupBy, pstrFormatByRef, strSumGanzAusdruck)
         End Select
 
         ' "NULL" is a placeholder column. It has no place in GROUP BY, so it is dropped there and

@@ -27,19 +27,19 @@ Partial Public Class C_GenOld
       ' Module builders get the same arguments and set pBasicTableByRef themselves. Their result
       ' replaces pStrFrom, and pJoin stays empty for them.
       Case "LAGER"
-        pStrFrom = C_Gen_Lager.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "HOLZLAGER"
-        pStrFrom = C_Gen_HolzLager.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "SOLLSTUNDEN"
-        pStrFrom = C_Gen_SollStunden.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "FORD"
-        pStrFrom = C_Gen_Foerderung.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "LOSVO"
-        pStrFrom = C_Gen_LosVorgabe.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
 
       Case "REPORT_ADDONS"
@@ -62,41 +62,41 @@ Partial Public Class C_GenOld
         End Select
 
       Case "BER_MEL"
-        pStrFrom = C_Gen_BRIRIVO_SIN.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "ANLIEFERUNG"
-        pStrFrom = C_Gen_BRIRIVO_DC.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "TRANS_AUF"
-        pStrFrom = C_Gen_BRIRIVO_TO.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "LIEFERSCHEIN"
-        pStrFrom = C_Gen_BRIRIVO_TDN.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "ANNAHMESCHEIN"
-        pStrFrom = C_Gen_BRIRIVO_AN.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "CIM"
-        pStrFrom = C_Gen_CIM.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "KK"
-        pStrFrom = C_Gen_KleineKunde.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "BM"
 
-        pStrFrom = C_Gen_BM.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "PLAN_OBRINO"
-        pStrFrom = C_Gen_PlanOBRINO.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "PLAN_FBW"
-        pStrFrom = C_Gen_PlanFBW.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "EUDR"
-        pStrFrom = C_Gen_EUDR.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "VERSAND_MAIL"
-        pStrFrom = C_Gen_Mailversand.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "TBL"
         ' Builds one row per table: its ID, its name and its row count as AUSWAHL. Tag is inserted
@@ -263,22 +263,22 @@ Partial Public Class C_GenOld
         End Select
 
       Case "AUFTRAG"
-        pStrFrom = C_Gen_Auftrag.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "BELEG"
-        pStrFrom = C_Gen_BELEG.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "WAREN"
-        pStrFrom = C_Gen_WarenKatalog.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "KLR"
-        pStrFrom = C_Gen_KLR.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "ZEIT"
-        pStrFrom = C_Gen_ZeitErfassung.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "MASCHINENBUCH"
-        pStrFrom = C_Gen_Maschienen.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       ' No branch here: pStrFrom comes back unchanged and the base table stays empty.
       Case "FREIOBJEKTE"
@@ -309,28 +309,28 @@ Partial Public Class C_GenOld
 
         End Select
       Case "ANGEBOT"
-        pStrFrom = C_Gen_Angebot.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "RECH"
         pStrFrom = C_Gen_Rech.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "VERTRAG"
-        pStrFrom = C_Gen_VERTRAG.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "HAB"
-        pStrFrom = C_Gen_HAB.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "STEH"
-        pStrFrom = C_Gen_Steh.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "ADR"
-        pStrFrom = C_Gen_ADR.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "USERS"
-        pStrFrom = C_Gen_Users.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "WPV_KOPF"
-        pStrFrom = C_Gen_WPV.GetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
+        pStrFrom = GenGetFrom(pTyp, pId, pStrFrom, pBasicTableByRef)
 
       Case "STEHIMPAPR", "IMPELDAT", "IMPORTFHP", "IMPORTNGDATEI", "IMPORTWFP", "IMPORTCIM", "IMPORTVERTRAG"
 
@@ -391,7 +391,7 @@ Partial Public Class C_GenOld
 
         If Left(Trim(UCase(pStrFrom)), 4) = "FROM" Then
           '// Fehler im Code!
-          LanviVo.C_MssgBox.ucMssgBox("Error In GetFrom", LanviVo.ucMssgBoxTyp.Err, "", "")
+          LanviVo.C_MssgBox.ucMssgBox("Error In GetFrom", LanviVo.ucMssgBoxTyp.Fehler, "", "")
         End If
 
         For i = 0 To files.Length - 1

@@ -7,6 +7,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowAutoFilterRow { get; set; }
         public bool ShowFooter { get; set; }
         public bool ShowPreview { get; set; }
+        public bool AutoCalcPreviewLineCount { get; set; }
         public bool ColumnAutoWidth { get; set; } = true;
         public GroupFooterShowMode GroupFooterShowMode { get; set; }
         public bool UseParentAutoScaleFactor { get; set; }

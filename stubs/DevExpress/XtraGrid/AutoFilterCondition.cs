@@ -1,5 +1,0 @@
-// Stand-in for the DevExpress library: DevExpress.XtraGrid.AutoFilterCondition.
-namespace DevExpress.XtraGrid
-{
-    public enum AutoFilterCondition { Default, Like, Equals, Contains, BeginsWith }
-}
