@@ -31,8 +31,7 @@ Public Class GenModuleRegistry
         Register("ADR", AddressOf C_Gen_ADR.CreateGenerator)
         Register("AUFTRAG", AddressOf C_Gen_Auftrag.CreateGenerator)
         Register("BELEG", AddressOf C_Gen_Beleg.CreateGenerator)
-        ' Not registered: C_Gen_HAB has no CreateGenerator in either copy (see README.md).
-        ' Register("HAB", AddressOf C_Gen_HAB.CreateGenerator)
+        Register("HAB", AddressOf C_Gen_HAB.CreateGenerator)
         Register("PLAN_OBRINO", AddressOf C_Gen_PlanOBRINO.CreateGenerator)
         Register("BER_MEL", AddressOf C_Gen_BRIRIVO_SIN.CreateGenerator)
         Register("ANLIEFERUNG", AddressOf C_Gen_BRIRIVO_DC.CreateGenerator)
@@ -42,8 +41,7 @@ Public Class GenModuleRegistry
         Register("STEH", AddressOf C_Gen_Steh.CreateGenerator)
         Register("WAREN", AddressOf C_Gen_WarenKatalog.CreateGenerator)
         Register("MASCHINENBUCH", AddressOf C_Gen_Maschienen.CreateGenerator)
-        ' Not registered: C_Gen_Rechnung has no CreateGenerator in either copy (see README.md).
-        ' Register("RECH", AddressOf C_Gen_Rechnung.CreateGenerator)
+        Register("RECH", AddressOf C_Gen_Rechnung.CreateGenerator)
         Register("ANGEBOT", AddressOf C_Gen_Angebot.CreateGenerator)
         Register("VERTRAG", AddressOf C_Gen_Vertrag.CreateGenerator)
         Register("WPV_KOPF", AddressOf C_Gen_WPV.CreateGenerator)
