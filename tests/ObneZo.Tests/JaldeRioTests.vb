@@ -39,3 +39,80 @@ Public Class JaldeRioTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The list generators on a fresh stand-in database (made from db/): the main window's path from a node tag
+''' (C_Gen_Typ, GenModuleRegistry, GetMainFromWhere, SqlGenerator) to the rows of the list.
+''' </summary>
+Public Class JaldeRioListTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "jalderio-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoGen;Integrated Security=True"
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(_dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        Dim d As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.File.Exists(IO.Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", IO.Path.Combine(d.FullName, "db"))
+        Exec("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+        Exec("INSERT INTO T_FWJ (KURZ, LANG) VALUES (N'25', N'2025')")
+        Exec("INSERT INTO HAB_KOPF (NAME, ID_ACL, ID_T_FWJ, DATUM_HAB) VALUES (N'Fichte Nord', 1, 1, '2025-03-01')")
+        Exec("INSERT INTO HAB (ID_HAB_KOPF, NUMMER, KUBATUR) VALUES (1, N'1', 12.5), (1, N'2', 7.25)")
+        C_ObneZoGenDLL.SetConnectionString = _connStr
+        C_ObneZoGenDLL.ID_ACL = 1
+        C_ObneZoGenDLL.ID_USER = 1
+    End Sub
+
+    Private Sub Exec(sql As String)
+        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
+            c.Open()
+            Using cmd As New Microsoft.Data.SqlClient.SqlCommand(sql, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Microsoft.Data.SqlClient.SqlConnection.ClearAllPools()
+        IO.Directory.Delete(_dir, True)
+    End Sub
+
+    ''' <summary>What the main window does for a node: generator of the tag, main FROM/WHERE, the SQL of the default columns, its rows.</summary>
+    Private Function ListRows(nodeTag As String, columnIds As List(Of Integer)) As DataTable
+        Dim gm As GenModule = GenModuleRegistry.GetModule(C_Gen_Typ.getGeneratorType(nodeTag), nodeTag)
+        Dim fw = gm.GetMainFromWhere(nodeTag, C_ObneZoGenDLL.ID_ACL)
+        Dim sql As String = New SqlGenerator(gm, columnIds, False, fw.Item1, fw.Item2).GenerateSql()
+        Dim dt As New DataTable
+        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
+            Using da As New Microsoft.Data.SqlClient.SqlDataAdapter(sql, c)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
+    <Fact>
+    Public Sub AddressAndTimberListsShowTheRowsOfTheirTables()
+        Dim adr = ListRows("ADR", GenModuleRegistry.GetModule("ADR").GetDefaultColumnIds("ADR"))
+        Assert.Equal(2, adr.Rows.Count)
+        Assert.Contains(adr.Rows.Cast(Of DataRow)(), Function(r) r.ItemArray.Contains("Müller"))
+
+        Dim hab = ListRows("HAB", New List(Of Integer) From {10, 12, 13, 71})
+        Assert.Equal(2, hab.Rows.Count)
+        Assert.All(hab.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal({"Fichte Nord", "2025"}, {r("NAME"), r("LANG")}))
+        Assert.Equal(19.75D, hab.Rows.Cast(Of DataRow)().Sum(Function(r) CDec(r("AGR3"))))
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceListJoinsTheFreeFieldsBeforeTheirLookups()
+        Dim from As String = GenModuleRegistry.GetModule("RECH").GetFromSQL(39)
+        Assert.Matches("^RECH_KOPF +INNER JOIN RECH_KOPF_FREE .* LEFT JOIN T_RELTABLE T_RELTABLE1 ON T_RELTABLE1.ID = RECH_KOPF_FREE.ID_T_RELTABLE1", from)
+    End Sub
+
+End Class
