@@ -15,7 +15,7 @@ namespace DevExpress.XtraGrid
     /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
     /// child controls, but a text box while a cell is edited.
     /// </summary>
-    public class GridControl : Control
+    public class GridControl : Control, System.ComponentModel.ISupportInitialize
     {
         BaseView mainView;
         object dataSource;
@@ -34,6 +34,11 @@ namespace DevExpress.XtraGrid
 
         public Collection<BaseView> Views { get; private set; }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+        public DevExpress.XtraEditors.ControlNavigator EmbeddedNavigator { get; } = new DevExpress.XtraEditors.ControlNavigator();
+        public bool UseEmbeddedNavigator { get; set; }
+        public GridLevelTree LevelTree { get; } = new GridLevelTree();
+        /// <summary>The views of the grid (the same list as Views).</summary>
+        public ViewRepositoryCollection ViewCollection { get { return new ViewRepositoryCollection(Views); } }
 
         public BaseView MainView
         {
@@ -78,6 +83,8 @@ namespace DevExpress.XtraGrid
         internal void ClearSelection() { Invalidate(); }
         public void RefreshDataSource() { RefreshView(); }
         public void ForceInitialize() { RefreshView(); }
+        void System.ComponentModel.ISupportInitialize.BeginInit() { }
+        void System.ComponentModel.ISupportInitialize.EndInit() { RefreshView(); }
         public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
         public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
 
@@ -142,6 +149,8 @@ namespace DevExpress.XtraGrid
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
         }
+
+        protected override void OnDoubleClick(EventArgs e) { base.OnDoubleClick(e); if (mainView != null) mainView.RaiseDoubleClick(e); }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
         protected override void OnKeyDown(KeyEventArgs e)

@@ -6,13 +6,18 @@ using DevExpress.Utils;
 namespace DevExpress.XtraGrid.Views.Base
 {
     /// <summary>A view of a GridControl; its layout is saved and restored as XML.</summary>
-    public class BaseView : System.ComponentModel.Component
+    public class BaseView : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize
     {
         int lockUpdate;
 
         public GridControl GridControl { get; set; }
         public string Name { get; set; } = "";
+        /// <summary>Raised when the grid control is double-clicked.</summary>
+        public event System.EventHandler DoubleClick;
+        internal void RaiseDoubleClick(System.EventArgs e) { if (DoubleClick != null) DoubleClick(this, e); }
 
+        void System.ComponentModel.ISupportInitialize.BeginInit() { BeginUpdate(); }
+        void System.ComponentModel.ISupportInitialize.EndInit() { EndUpdate(); }
         public virtual void BeginUpdate() { lockUpdate++; }
         public virtual void EndUpdate() { if (lockUpdate > 0) lockUpdate--; LayoutChanged(); }
         public bool IsUpdateLocked { get { return lockUpdate > 0; } }

@@ -98,6 +98,9 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         internal void SetFocusedRowFromGrid(int value) { if (value >= 0) FocusedRowHandle = value; }
         public void MoveBy(int delta) { FocusedRowHandle = FocusedRowHandle + delta; }
+        /// <summary>The selection is the focused row (one row, when there are rows).</summary>
+        public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
+        public int[] GetSelectedRows() { return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0]; }
         public GridColumn FocusedColumn { get; set; }
 
         public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }

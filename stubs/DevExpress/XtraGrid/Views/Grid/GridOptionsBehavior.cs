@@ -5,5 +5,6 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool Editable { get; set; } = true;
         public bool ReadOnly { get; set; }
+        public bool AllowIncrementalSearch { get; set; }
     }
 }

@@ -7,5 +7,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AllowFilter { get; set; } = true;
         public bool AllowColumnMoving { get; set; } = true;
         public bool AllowQuickHideColumns { get; set; } = true;
+        public bool AllowGroup { get; set; } = true;
     }
 }

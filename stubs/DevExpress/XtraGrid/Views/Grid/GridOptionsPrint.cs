@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsPrint.
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsPrint
+    {
+        public bool PrintDetails { get; set; }
+        public bool PrintFilterInfo { get; set; }
+        public bool PrintPreview { get; set; }
+    }
+}

@@ -1,0 +1,91 @@
+Imports System.IO
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
+Imports DorlaVex
+Imports ValvaLia
+Imports Xunit
+
+''' <summary>
+''' F_DB_Auswahl, the database picker shown when the ini holds several connections, over C_ConnStr.
+''' </summary>
+Public Class ValvaLiaTests
+    Implements IDisposable
+
+    Private ReadOnly _ini As String = Path.Combine(Path.GetTempPath(), "valvalia-" & Guid.NewGuid().ToString("N") & ".config")
+
+    Public Sub New()
+        File.WriteAllText(_ini,
+            "<configuration><connectionStrings>" &
+            "<add name=""ConnectionMSSQL"" providerName=""System.Data.SqlClient"" connectionString=""Data Source=S1;Initial Catalog=Forst;Integrated Security=True"" />" &
+            "<add name=""ConnectionMSSQL"" providerName=""System.Data.SqlClient"" connectionString=""Data Source=S2;Initial Catalog=Holz;User ID=hans;Password=x"" />" &
+            "<add name=""ConnectionMSSQL"" providerName=""System.Data.SqlClient"" connectionString=""Data Source=S3;Initial Catalog=Wald;Integrated Security=True"" />" &
+            "</connectionStrings></configuration>")
+        C_ConnStr.IniFilePath = _ini
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        C_ConnStr.ConnectionIndex = 0
+        File.Delete(_ini)
+    End Sub
+
+    ''' <summary>One row a connection of the ini, as the main program lists them.</summary>
+    Private Function ConnectionTable() As DataTable
+        Dim tab As New DataTable
+        tab.Columns.Add("ID", GetType(Integer))
+        tab.Columns.Add("Data Source", GetType(String))
+        tab.Columns.Add("Initial Catalog", GetType(String))
+        tab.Columns.Add("Integrated Security", GetType(Boolean))
+        tab.Columns.Add("User ID", GetType(String))
+        Dim conns = XDocument.Load(_ini).Descendants("add").ToList()
+        For i As Integer = 0 To conns.Count - 1
+            Dim b As New Common.DbConnectionStringBuilder With {.ConnectionString = conns(i).@connectionString}
+            Dim v = Function(k As String) If(b.ContainsKey(k), CStr(b(k)), "")
+            tab.Rows.Add(i, v("Data Source"), v("Initial Catalog"), v("Integrated Security") = "True", v("User ID"))
+        Next
+        Return tab
+    End Function
+
+    ''' <summary>Shows the picker; pick chooses a row (or -1: cancel) once the form is up.</summary>
+    Private Function RunPicker(pick As Integer, language As String, ByRef selId As String, ByRef view As GridView) As Boolean
+        Dim dlg As New F_DB_Auswahl
+        Dim seen As GridView = Nothing
+        AddHandler dlg.Shown, Sub()
+                                  seen = DirectCast(DirectCast(dlg.Controls("gcHelp"), GridControl).MainView, GridView)
+                                  If pick < 0 Then
+                                      DirectCast(dlg.CancelButton, Button).PerformClick()
+                                  Else
+                                      seen.FocusedRowHandle = pick
+                                      DirectCast(dlg.AcceptButton, Button).PerformClick()
+                                  End If
+                              End Sub
+        Dim ok = dlg.Run(ConnectionTable(), selId, language)
+        view = seen
+        dlg.Dispose()
+        Return ok
+    End Function
+
+    <Fact>
+    Public Sub Picker_ListsTheIniConnections_AndC_ConnStrUsesTheChosenOne()
+        Dim selId As String = Nothing
+        Dim view As GridView = Nothing
+        Assert.True(RunPicker(2, "GB", selId, view))
+        Assert.Equal("2", selId)
+        Assert.Equal(3, view.RowCount)
+        ' The ID column is hidden; the known fields carry captions in the chosen language.
+        Assert.False(view.Columns("ID").Visible)
+        Assert.Equal("Server name", view.Columns("Data Source").Caption)
+        Assert.Equal("User ID", view.Columns("User ID").Caption)
+
+        C_ConnStr.ConnectionIndex = CInt(selId)
+        Assert.Equal("Data Source=S3;Initial Catalog=Wald;Integrated Security=True;MultipleActiveResultSets=true;Encrypt=false", C_ConnStr.ConnStr(False))
+    End Sub
+
+    <Fact>
+    Public Sub Picker_Cancel_ReturnsFalseAndEmptyId_GermanCaptions()
+        Dim selId As String = "x"
+        Dim view As GridView = Nothing
+        Assert.False(RunPicker(-1, "DE", selId, view))
+        Assert.Equal("", selId)
+        Assert.Equal("Datenbank", view.Columns("Initial Catalog").Caption)
+    End Sub
+End Class
