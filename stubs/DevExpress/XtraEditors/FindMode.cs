@@ -1,5 +1,13 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.FindMode.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
 namespace DevExpress.XtraEditors
 {
-    public enum FindMode { Default, Always, FindClick }
+    public enum FindMode
+    {
+        Default, Always, FindClick
+    }
 }

@@ -1,10 +1,14 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.GridLevelNode.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
 namespace DevExpress.XtraGrid
 {
-    /// <summary>A detail level of the grid, named by its relation.</summary>
     public class GridLevelNode
     {
-        public string RelationName { get; set; } = "";
+        public string RelationName { get; set; }
         public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection();
     }
 }

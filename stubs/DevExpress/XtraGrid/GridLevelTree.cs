@@ -1,6 +1,13 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.GridLevelTree.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
 namespace DevExpress.XtraGrid
 {
-    /// <summary>The root of the grid's detail levels.</summary>
-    public class GridLevelTree : GridLevelNode { }
+    public class GridLevelTree
+    {
+        public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection();
+    }
 }

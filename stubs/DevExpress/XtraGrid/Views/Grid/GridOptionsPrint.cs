@@ -1,4 +1,9 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsPrint.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
 namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridOptionsPrint

@@ -1,5 +1,13 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GroupFooterShowMode.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public enum GroupFooterShowMode { Hidden, VisibleIfExpanded, VisibleAlways }
+    public enum GroupFooterShowMode
+    {
+        Hidden, VisibleIfExpanded, VisibleAlways
+    }
 }
