@@ -2,5 +2,8 @@
 namespace DevExpress.XtraEditors
 {
     /// <summary>A list box; items, DataSource, DisplayMember and the selection are those of ListBox.</summary>
-    public class ListBoxControl : System.Windows.Forms.ListBox { }
+    public class ListBoxControl : System.Windows.Forms.ListBox
+    {
+        public bool ItemAutoHeight { get; set; }
+    }
 }

@@ -1,0 +1,16 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.PictureEdit.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Controls;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class PictureEdit : PictureBox
+    {
+        public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
+        public object EditValue { get { return Image; } set { Image = value as Image; } }
+    }
+}
