@@ -88,4 +88,20 @@ Public Class ValvaLiaTests
         Assert.Equal("", selId)
         Assert.Equal("Datenbank", view.Columns("Initial Catalog").Caption)
     End Sub
+    <Fact>
+    Public Sub FilteringPanel_ShowsTheGridFields_ButID()
+        Dim tab As New DataTable
+        tab.Columns.Add("ID", GetType(Integer))
+        tab.Columns.Add("NAME", GetType(String))
+        tab.Columns.Add("ORT", GetType(String))
+        Dim grid As New GridControl
+        Dim view As New GridView(grid)
+        grid.DataSource = tab
+        Using uc As New ucGridFilteringContext
+            Assert.True(uc.Init(view))
+            Dim panel = DirectCast(uc.Controls("acFilter"), DevExpress.XtraBars.Navigation.AccordionControl)
+            Assert.Equal({"NAME", "ORT"}, panel.Elements.Select(Function(el) el.Text).ToArray())
+            Assert.Null(uc.getPrevFilterCriteria())
+        End Using
+    End Sub
 End Class

@@ -114,6 +114,13 @@ namespace DevExpress.XtraGrid.Views.Base
             get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
         }
         public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
+        DevExpress.Data.Filtering.CriteriaOperator viewCriteria;
+        /// <summary>The filter as a criteria: one set here, else the column filters; null clears the filter.</summary>
+        public DevExpress.Data.Filtering.CriteriaOperator ActiveFilterCriteria
+        {
+            get { return viewCriteria ?? DevExpress.Data.Filtering.CriteriaOperator.Parse(ActiveFilterString); }
+            set { viewCriteria = value; if (value == null) ClearColumnsFilter(); else LayoutChanged(); }
+        }
         public void ClearSorting() { BeginUpdate(); foreach (var c in Columns) c.SortOrder = ColumnSortOrder.None; EndUpdate(); }
         public void ClearSelection() { if (GridControl != null) GridControl.ClearSelection(); }
         /// <summary>Column errors are not kept by this stand-in, so there are none to clear.</summary>
