@@ -104,4 +104,11 @@ Public Class ValvaLiaTests
             Assert.Null(uc.getPrevFilterCriteria())
         End Using
     End Sub
+    <Fact>
+    Public Sub PdfConverters_ShowRectanglesTruncated_AndColoursInTheGridCulture()
+        Dim rect As New DevExpress.Pdf.PdfRectangle(12.9, -3.7, 100.2, 50)
+        Assert.Equal("Left=12, Bottom=-3, Right=100, Top=50", New PdfRectangleTypeConverter().ConvertTo(Nothing, Nothing, rect, GetType(String)))
+        Dim color As New DevExpress.Pdf.PdfRGBColor(0.5, 1, 0)
+        Assert.Equal("R=0,500, G=1,000, B=0,000", New PdfRGBColorTypeConverter().ConvertTo(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), color, GetType(String)))
+    End Sub
 End Class
