@@ -111,4 +111,20 @@ Public Class ValvaLiaTests
         Dim color As New DevExpress.Pdf.PdfRGBColor(0.5, 1, 0)
         Assert.Equal("R=0,500, G=1,000, B=0,000", New PdfRGBColorTypeConverter().ConvertTo(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), color, GetType(String)))
     End Sub
+    <Fact>
+    Public Sub PdfPassword_DefaultsRestrictNothing_AndTheChoicesGoIntoTheEncryption()
+        Using uc As New ucPDF_Password
+            uc.Controls.Find("teOwnerPassword", True)(0).Text = "owner"
+            uc.Controls.Find("teUserPassword", True)(0).Text = "user"
+            Dim enc = uc.encrypt
+            Assert.Equal("owner", enc.OwnerPasswordString)
+            Assert.Equal("user", enc.UserPasswordString)
+            Assert.Equal(DevExpress.Pdf.PdfEncryptionAlgorithm.Aes128, enc.Algorithm)
+            Assert.Equal(DevExpress.Pdf.PdfDocumentPrintingPermissions.FullPrinting, enc.PrintingPermissions)
+            Assert.Equal(DevExpress.Pdf.PdfDocumentInteractivityPermissions.All, enc.InteractivityPermissions)
+
+            DirectCast(uc.Controls.Find("cbPrinting", True)(0), ComboBox).SelectedIndex = 0
+            Assert.Equal(DevExpress.Pdf.PdfDocumentPrintingPermissions.None, uc.encrypt.PrintingPermissions)
+        End Using
+    End Sub
 End Class
