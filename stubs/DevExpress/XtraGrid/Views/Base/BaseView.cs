@@ -15,14 +15,15 @@ namespace DevExpress.XtraGrid.Views.Base
         public GridControl GridControl { get; set; }
         public string Name { get; set; } = "";
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        /// <summary>Raised when the grid control is double-clicked.</summary>
         public event EventHandler DoubleClick;
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
         /// <summary>Called by the grid when its data source or view changes.</summary>
         protected internal virtual void OnDataSourceChanged() { }
-        public void BeginInit() { }
-        public void EndInit() { }
         public bool Focus() { return GridControl != null && GridControl.Focus(); }
 
+        public void BeginInit() { BeginUpdate(); }
+        public void EndInit() { EndUpdate(); }
         public virtual void BeginUpdate() { lockUpdate++; }
         public virtual void EndUpdate() { if (lockUpdate > 0) lockUpdate--; LayoutChanged(); }
         public bool IsUpdateLocked { get { return lockUpdate > 0; } }

@@ -126,6 +126,9 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         internal void SetFocusedRowFromGrid(int value) { if (value >= 0) FocusedRowHandle = value; }
         public void MoveBy(int delta) { FocusedRowHandle = FocusedRowHandle + delta; }
+        /// <summary>The selection is the focused row (one row, when there are rows); GridView adds multi-select.</summary>
+        public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
+        public virtual int[] GetSelectedRows() { return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0]; }
         public GridColumn FocusedColumn { get; set; }
 
         public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }
@@ -139,6 +142,13 @@ namespace DevExpress.XtraGrid.Views.Base
             get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
         }
         public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
+        DevExpress.Data.Filtering.CriteriaOperator viewCriteria;
+        /// <summary>The filter as a criteria: one set here, else the column filters; null clears the filter.</summary>
+        public DevExpress.Data.Filtering.CriteriaOperator ActiveFilterCriteria
+        {
+            get { return viewCriteria ?? DevExpress.Data.Filtering.CriteriaOperator.Parse(ActiveFilterString); }
+            set { viewCriteria = value; if (value == null) ClearColumnsFilter(); else LayoutChanged(); }
+        }
         public void ClearSorting() { BeginUpdate(); foreach (var c in Columns) c.SortOrder = ColumnSortOrder.None; EndUpdate(); }
         public void ClearSelection() { if (GridControl != null) GridControl.ClearSelection(); }
         /// <summary>Column errors are not kept by this stand-in, so there are none to clear.</summary>

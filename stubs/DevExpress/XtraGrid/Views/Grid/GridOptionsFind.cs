@@ -1,9 +1,4 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsFind.
-using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
-
 namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridOptionsFind
@@ -11,7 +6,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AlwaysVisible { get; set; }
         public bool AllowFindPanel { get; set; } = true;
         public int FindDelay { get; set; } = 1000;
-        public DevExpress.XtraEditors.FindMode FindMode { get; set; }
+        public DevExpress.XtraEditors.FindMode FindMode { get; set; } = DevExpress.XtraEditors.FindMode.Default;
         public DevExpress.XtraEditors.FindPanelBehavior Behavior { get; set; }
         public DevExpress.Data.Filtering.FilterCondition Condition { get; set; }
         public DevExpress.XtraEditors.FindPanelParserKind ParserKind { get; set; }
