@@ -1,7 +1,6 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.GridControl.
 using System;
 using System.Collections.Generic;
-using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
@@ -40,13 +39,13 @@ namespace DevExpress.XtraGrid
         public ViewRepositoryCollection ViewCollection { get { return Views; } }
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         public RepositoryItemList RepositoryItems { get; } = new RepositoryItemList();
-        public ControlNavigator EmbeddedNavigator { get; } = new ControlNavigator();
+        public DevExpress.XtraEditors.ControlNavigator EmbeddedNavigator { get; } = new DevExpress.XtraEditors.ControlNavigator();
         public bool UseEmbeddedNavigator { get; set; }
         public bool ShowOnlyPredefinedDetails { get; set; }
         public GridLevelTree LevelTree { get; } = new GridLevelTree();
         public event KeyEventHandler ProcessGridKey;
         public void BeginInit() { }
-        public void EndInit() { }
+        public void EndInit() { RefreshView(); }
         public class RepositoryItemList : List<DevExpress.XtraEditors.Repository.RepositoryItem> { public void AddRange(DevExpress.XtraEditors.Repository.RepositoryItem[] items) { base.AddRange(items); } }
 
         public BaseView MainView

@@ -9,7 +9,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowPreview { get; set; }
         public bool AutoCalcPreviewLineCount { get; set; }
         public bool ColumnAutoWidth { get; set; } = true;
-        public GroupFooterShowMode GroupFooterShowMode { get; set; }
+        public GroupFooterShowMode GroupFooterShowMode { get; set; } = GroupFooterShowMode.VisibleIfExpanded;
         public bool UseParentAutoScaleFactor { get; set; }
     }
 }
