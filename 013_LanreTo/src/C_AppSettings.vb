@@ -78,7 +78,7 @@ Public NotInheritable Class C_AppSettings
                     principal = Nothing
 
                 Catch ex As Exception
-                    If showErrMsg Then C_MssgBox.Meldung("IN-GL-34{" & ex.Message & "}", MB64, "", "")
+                    If showErrMsg Then C_MssgBox.Meldung("IN-GL-34{" & ex.Message & "}", ucMssgBoxTyp.Info, "", "")
                 End Try
             Else
 
@@ -108,7 +108,7 @@ Public NotInheritable Class C_AppSettings
                                                                                                 .SmtpNotifyEmail = GetAppSettings(Of Boolean)(propertyName & "_USE_DELIVERY_NOTIFICATION"),
                                                                                                 .SmtpDomain = GetAppSettings(Of String)(propertyName & "_DOMAIN"),
                                                                                                 .SendMailProtocol = CType(GetAppSettings(Of Integer)(propertyName & "_SEND_PROTOCOL"), C_MailConfigaration.SendProtocol),
-                                                                                                .SendAuthType = If(GetAppSettings(Of Boolean)(propertyName & "_SEND_AUTH_TYPE") = True, C_MailConfigaration.AuthType.OAuth2, C_MailConfigaration.AuthType.None),
+                                                                                                .SendAuthType = If(GetAppSettings(Of Boolean)(propertyName & "_SEND_AUTH_TYPE") = True, C_MailConfigaration.AuthType.OAuth2, C_MailConfigaration.AuthType.Basic),
                                                                                                 .AplicationClientId = GetAppSettings(Of String)("OAUTH_CLIENT_ID"),
                                                                                                 .AplicationTenantId = GetAppSettings(Of String)("OAUTH_TENANT_ID"),
                                                                                                 .AplicationSecret = GetAppSettings(Of String)("OAUTH_CLIENT_SECRET"),

@@ -4,7 +4,7 @@ Imports Microsoft.Data.SqlClient
 Imports LanviVo
 Imports CalbeTra
 Imports DorlaVex
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports ValvaLia
 
 Public Class C_Password
@@ -179,15 +179,15 @@ Public Class C_Password
         Dim lRes As (Result As DPAPIInitResult, ErrorMessage As String) = InitializeDPAPI(DPAPIEnabled, lMasterPasswordBlob, DPAPIVerificationToken)
 
         Select Case lRes.Result
-            Case DPAPIInitResult.Success, DPAPIInitResult.NotEnabled
+            Case DPAPIInitResult.Success, DPAPIInitResult.DPAPIDisabled
                 Return 1
-            Case DPAPIInitResult.NoMasterPassword
+            Case DPAPIInitResult.NoRecordFound
                 C_MssgBox.ucMssgBox("DPAPI: Kein Eintrag für diesen Benutzer/PC gefunden. Bitte wenden Sie sich an Ihren Administrator.", ucMssgBoxTyp.Wichtig)
                 Return -1
-            Case DPAPIInitResult.InvalidMasterPassword
+            Case DPAPIInitResult.MasterPasswordInvalid
                 C_MssgBox.ucMssgBox("DPAPI: Das Master-Passwort ist ungültig. Bitte wenden Sie sich an Ihren Administrator.", ucMssgBoxTyp.Wichtig)
                 Return 0
-            Case DPAPIInitResult.CryptographicError
+            Case DPAPIInitResult.[Error]
                 C_MssgBox.ucMssgBox($"DPAPI: Bei der Initialisierung der Verschlüsselung ist ein Fehler aufgetreten." & vbCrLf & $"{lRes.ErrorMessage}", ucMssgBoxTyp.Wichtig)
                 Return 0
             Case Else
@@ -220,12 +220,12 @@ Public Class C_Password
             If pDPAPIEnabled = False Then
                 C_SharedData.DPAPIEnabled = False
                 C_SharedData.DPAPIMasterPassword = Nothing
-                Return (DPAPIInitResult.NotEnabled, "")
+                Return (DPAPIInitResult.DPAPIDisabled, "")
             End If
 
             ' DPAPI is enabled, load and verify master password
             If String.IsNullOrEmpty(pEncryptedBlob) Then
-                Return (DPAPIInitResult.NoMasterPassword, "")
+                Return (DPAPIInitResult.NoRecordFound, "")
             End If
 
             ' Decrypt the master password
@@ -233,7 +233,7 @@ Public Class C_Password
 
             ' Verify it matches the verification token
             If Not C_PasswordEncryption.VerifyMasterPassword(lMasterPassword, pVerificationToken) Then
-                Return (DPAPIInitResult.InvalidMasterPassword, "")
+                Return (DPAPIInitResult.MasterPasswordInvalid, "")
             End If
 
             ' Success - lock in DPAPI mode
@@ -243,9 +243,9 @@ Public Class C_Password
             Return (DPAPIInitResult.Success, "")
 
         Catch ex As System.Security.Cryptography.CryptographicException
-            Return (DPAPIInitResult.CryptographicError, $"Cryptographic Exception" & vbNewLine & ex.Message)
+            Return (DPAPIInitResult.[Error], $"Cryptographic Exception" & vbNewLine & ex.Message)
         Catch ex As Exception
-            Return (DPAPIInitResult.CryptographicError, ex.Message)
+            Return (DPAPIInitResult.[Error], ex.Message)
         End Try
 
     End Function

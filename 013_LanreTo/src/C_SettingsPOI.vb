@@ -48,7 +48,7 @@ Public Class C_SettingsPOI
             C_Optionen.SetNumber("GMAP_POI_" & _strType & "_FONT_SIZE", ToolTipSize)
 
         Catch ex As Exception
-            C_MssgBox.ucMssgBox("Fehler POI:" & ex.Message, MB16, "", "")
+            C_MssgBox.ucMssgBox("Fehler POI:" & ex.Message, ucMssgBoxTyp.Fehler, "", "")
         End Try
 
     End Sub
