@@ -6,8 +6,10 @@ using System.Windows.Forms;
 
 namespace DevExpress.Utils.Layout
 {
-    public class TablePanel : TableLayoutPanel
+    public class TablePanel : TableLayoutPanel, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
         public TablePanel()
         {
             Columns = new TablePanelEntityCollection<TablePanelColumn>(SyncColumns);
