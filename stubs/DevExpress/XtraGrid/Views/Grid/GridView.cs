@@ -28,7 +28,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
         public GridGroupSummaryItemCollection GroupSummary { get; } = new GridGroupSummaryItemCollection();
-        public DrawFocusRectStyle FocusRectStyle { get; set; }
+        public DrawFocusRectStyle FocusRectStyle { get; set; } = DrawFocusRectStyle.CellFocus;
         public int FooterPanelHeight { get; set; }
         public int HorzScrollStep { get; set; }
         public string PreviewFieldName { get; set; } = "";
@@ -53,12 +53,11 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         // Selection: without multi-select the focused row is the selection.
         /// <summary>The selected rows; without multi-select the focused row.</summary>
-        public int[] GetSelectedRows()
+        public override int[] GetSelectedRows()
         {
-            if (!OptionsSelection.MultiSelect) return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0];
+            if (!OptionsSelection.MultiSelect) return base.GetSelectedRows();
             return selected.Where(IsValidRowHandle).ToArray();
         }
-        public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
         public void SelectRow(int rowHandle)
         {
             if (!IsValidRowHandle(rowHandle)) return;

@@ -1,10 +1,5 @@
-// Stand-in for the DevExpress library: DevExpress.XtraGrid.NavigatorButtons.
-using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
-
-namespace DevExpress.XtraGrid
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.NavigatorButtons.
+namespace DevExpress.XtraEditors
 {
     public class NavigatorButtons
     {
