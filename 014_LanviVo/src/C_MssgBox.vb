@@ -60,7 +60,7 @@ Public Class C_MssgBox
                 End If
             End If
         End If
-        result = ObraBex.ucMssgBox.ucMssgBox(p_Text, p_Title, p_Typ, C_Loc.Language, p_FilePath, C_SharedData.Zoom)
+        result = ObraBex.ucMssgBox.v(p_Text, p_Title, p_Typ, C_Loc.Language, p_FilePath, C_SharedData.Zoom)
         WaitFormDialog.SetVisible = True
         WaitCursor.SetVisible = True
         If Dialog Then
@@ -132,7 +132,7 @@ Public Class C_MssgBox
                 End If
             End If
         End If
-        result = ObraBex.ucMssgBox.ucMssgBox(code_text, meldung_text, p_Typ, C_Loc.Language, p_FilePath, C_SharedData.Zoom)
+        result = ObraBex.ucMssgBox.v(code_text, meldung_text, p_Typ, C_Loc.Language, p_FilePath, C_SharedData.Zoom)
         WaitFormDialog.SetVisible = True
         WaitCursor.SetVisible = True
         If Dialog Then

@@ -2,7 +2,7 @@ Imports System.IO
 Imports DorlaVex.C_Data
 Imports System.Windows.Forms
 Imports ObraBex
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports System.Collections.Generic
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Base

@@ -933,7 +933,7 @@ Public Class Layoutmanager
 	End Sub
 
 	Public Shared Sub LoadFilterValues(ByRef pGVbyRef As GridView)
-		ArgumentNullException.ThrowIfNull(pGVbyRef, NameOf(pGVbyRef))
+		If pGVbyRef Is Nothing Then Throw New ArgumentNullException(NameOf(pGVbyRef))
 	End Sub
 #End Region
 End Class

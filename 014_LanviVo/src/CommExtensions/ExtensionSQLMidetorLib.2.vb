@@ -60,12 +60,12 @@ Public Module ExtensionSQLMidetorLib
         Return CalbeTra.CommExtensions.ExtensionsSQL.ToSQL_Date(pUcDate.ValueDate)
     End Function
     <System.Runtime.CompilerServices.Extension()>
-    Public Function ToSQL(pUcHelp As ObraBex.MidetorHelpEdit) As String
+    Public Function ToSQL(pUcHelp As MidetorHelpEdit) As String
         If String.IsNullOrEmpty(pUcHelp.ValueID) Then Return "NULL"
         Return CalbeTra.CommExtensions.ExtensionsSQL.ToSQL_FK(CInt("0" + pUcHelp.ValueID))
     End Function
     <System.Runtime.CompilerServices.Extension()>
-    Public Function ToSQL(pUcChkBox As ObraBex.MidetorCheckEdit) As String
+    Public Function ToSQL(pUcChkBox As MidetorCheckEdit) As String
         If pUcChkBox.ValueChecked Then
             Return "1"
         Else

@@ -11,6 +11,6 @@ namespace DevExpress.Skins
         public SkinElement(string name) { ElementName = name; }
         public string ElementName { get; }
         public SkinColor Color { get; } = new SkinColor();
-        public System.Collections.Hashtable Properties { get; } = new System.Collections.Hashtable();
+        public SkinProperties Properties { get; } = new SkinProperties();
     }
 }

@@ -7,5 +7,7 @@ namespace DevExpress.XtraTab
     {
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
+        /// <summary>The selected page, as the WinForms tab control's SelectedTab.</summary>
+        public XtraTabPage SelectedTabPage { get => SelectedTab as XtraTabPage; set => SelectedTab = value; }
     }
 }

@@ -27,6 +27,10 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControlStyle RibbonStyle { get; set; }
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
+        public RibbonQuickAccessToolbar Toolbar { get; } = new RibbonQuickAccessToolbar();
+        public DefaultBoolean ShowExpandCollapseButton { get; set; }
+        public CommandLayout CommandLayout { get; set; }
+        public bool Minimized { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);

@@ -9,5 +9,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public Control Control { get; set; }
         public Control MaximizedControl { get; set; }
         public string Caption { get; set; }
+        public DocumentManager Manager { get; set; }
     }
 }
