@@ -3,8 +3,7 @@ Imports LanviVo
 Imports Xunit
 
 ''' <summary>
-''' LanviVo's licence counts and options. Out of the build until C_Licence, C_Optionen and C_MssgBox
-''' are built (they need 025_ObraBex, 024_ValvaLia and 022_WfpLocCore's C_Loc): see README.md.
+''' LanviVo's licence counts, options and record locks.
 ''' </summary>
 Partial Public Class LanviVoTests
 
@@ -28,6 +27,18 @@ Partial Public Class LanviVoTests
         Assert.Equal("NRW", C_Optionen.GetText("DEMO_CLIENT"))
         Assert.Equal(7, C_Optionen.GetNumber("CHECK_SETTINGS_ON_START"))
         Assert.Equal("", C_Optionen.GetText("NO_SUCH_OPTION"))
+    End Sub
+
+    <Fact>
+    Public Sub Lock_OwnLockOpensAgain_AndLockOffReleasesIt()
+        Dim count As Func(Of Integer) = Function() CInt(C_Data.Table("SELECT COUNT(*) FROM LOCK_USERS WHERE ID_USERS = 1 AND ID_ADR = 42").Rows(0)(0))
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Assert.Equal(1, count())
+        ' The same user opens the record again without a second lock row.
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Assert.Equal(1, count())
+        C_Lock.LockOff("ID_ADR", 42)
+        Assert.Equal(0, count())
     End Sub
 
 End Class
