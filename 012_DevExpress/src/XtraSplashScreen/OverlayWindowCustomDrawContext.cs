@@ -4,11 +4,16 @@ namespace DevExpress.XtraSplashScreen {
     /// has already run or been replaced.
     /// </summary>
     public class OverlayWindowCustomDrawContext {
+#if !DX_STANDIN
         readonly OverlayLayeredWindowObjectInfoArgs drawArgs;
         readonly OverlayLayeredWindowDrawEventHandler draw;
         readonly OverlayLayeredWindowDrawEventHandler drawBackground;
         readonly OverlayLayeredWindowDrawEventHandler drawImage;
+#endif
         bool handled;
+#if DX_STANDIN
+        internal OverlayWindowCustomDrawContext() { }
+#else
 
         internal OverlayWindowCustomDrawContext(OverlayLayeredWindowDrawEventHandler draw, OverlayLayeredWindowDrawEventHandler drawBackground, OverlayLayeredWindowDrawEventHandler drawImage, OverlayLayeredWindowObjectInfoArgs drawArgs) {
             this.drawArgs = drawArgs;
@@ -17,7 +22,9 @@ namespace DevExpress.XtraSplashScreen {
             this.drawBackground = drawBackground;
             this.drawImage = drawImage;
         }
+#endif
         public bool Handled { get { return handled; } set { handled = value; } }
+#if !DX_STANDIN
         /// <summary>
         /// Runs the standard drawing at most once per context, so several painters sharing one
         /// context do not draw it twice.
@@ -38,5 +45,6 @@ namespace DevExpress.XtraSplashScreen {
             drawImage(DrawArgs);
         }
         public OverlayLayeredWindowObjectInfoArgs DrawArgs { get { return drawArgs; } }
+#endif
     }
 }

@@ -1,9 +1,10 @@
 using System;
 using System.Windows.Forms;
-using DevExpress.Skins;
-using DevExpress.XtraEditors;
 using System.ComponentModel;
 using DevExpress.XtraSplashScreen;
+#if !DX_STANDIN
+using DevExpress.Skins;
+using DevExpress.XtraEditors;
 using DevExpress.LookAndFeel;
 using DevExpress.Utils.Skins;
 using DevExpress.Utils.Menu;
@@ -19,6 +20,7 @@ using DevExpress.Utils.MVVM.Services;
 using DevExpress.Utils.Svg;
 using DevExpress.Utils.Animation;
 using DevExpress.Utils.Extensions;
+#endif
 namespace DevExpress.XtraWaitForm {
     /// <summary>
     /// Wait window. How far above other windows it stays is set by ShowOnTopMode and applied on
@@ -28,11 +30,13 @@ namespace DevExpress.XtraWaitForm {
         public WaitForm() {
             this.ShowOnTopMode = ShowFormOnTopMode.Default;
         }
+#if !DX_STANDIN
         protected override void OnLoad(EventArgs e) {
             base.OnLoad(e);
             // A new strategy is created and run on every load, after the base load handling.
             ApplyShowStrategy();
         }
+#endif
         [Obsolete("Use ShowOnTopMode instead"), EditorBrowsable(EditorBrowsableState.Never), Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public new bool TopMost {
             get { return base.TopMost; }
@@ -43,6 +47,7 @@ namespace DevExpress.XtraWaitForm {
         DefaultValue(ShowFormOnTopMode.Default),
         Description("Gets or sets above which windows the current WaitForm is displayed.")]
         public ShowFormOnTopMode ShowOnTopMode { get; set; }
+#if !DX_STANDIN
         protected override bool AllowActivateParentOnDelayedClosing {
             get {
                 // When the global SplashScreenManager switch is off, the parent is never activated
@@ -77,6 +82,7 @@ namespace DevExpress.XtraWaitForm {
             }
             base.Dispose(disposing);
         }
+#endif
         #region Obsolete API
         /// <summary>
         /// The bodies are empty, so calling these on a form that does not override them changes

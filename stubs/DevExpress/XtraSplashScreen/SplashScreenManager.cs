@@ -38,6 +38,23 @@ namespace DevExpress.XtraSplashScreen
             f.Show();
         }
 
+        /// <summary>Shows a splash form of the type (a WaitForm), owned by the parent form when one is given.</summary>
+        public static void ShowForm(Type type, bool useFadeIn, bool useFadeOut) { ShowForm(null, type, useFadeIn, useFadeOut, false); }
+        public static void ShowForm(Form parentForm, Type type, bool useFadeIn, bool useFadeOut, bool throwExceptionIfAlreadyOpened)
+        {
+            if (DefaultSplashForm != null && throwExceptionIfAlreadyOpened) throw new InvalidOperationException("Splash Form has already been displayed");
+            CloseForm(false);
+            var f = (Form)Activator.CreateInstance(type);
+            f.TopMost = true;
+            DefaultSplashForm = f;
+            Default = new SplashScreenManager();
+            if (parentForm != null && !parentForm.IsDisposed) f.Show(parentForm); else f.Show();
+        }
+
+        /// <summary>Hands the text to the wait form shown now.</summary>
+        public void SetWaitFormCaption(string caption) { if (DefaultSplashForm is DevExpress.XtraWaitForm.WaitForm w) w.SetCaption(caption); }
+        public void SetWaitFormDescription(string description) { if (DefaultSplashForm is DevExpress.XtraWaitForm.WaitForm w) w.SetDescription(description); }
+
         public static void CloseDefaultWaitForm()
         {
             CloseForm(false);
@@ -48,7 +65,14 @@ namespace DevExpress.XtraSplashScreen
         {
             readonly Control panel;
             public OverlayHandle(Control panel) { this.panel = panel; }
-            public void Close() { if (panel.Parent != null) panel.Parent.Controls.Remove(panel); panel.Dispose(); }
+            Control focus;
+            public void Close()
+            {
+                if (panel.Parent != null) panel.Parent.Controls.Remove(panel);
+                panel.Dispose();
+                if (focus != null && !focus.IsDisposed) focus.Focus();
+            }
+            public void QueueFocus(Control control) { focus = control; }
         }
 
         public static IOverlaySplashScreenHandle ShowOverlayForm(Control owner) { return ShowOverlayForm(owner, OverlayWindowOptions.Default); }
@@ -56,6 +80,9 @@ namespace DevExpress.XtraSplashScreen
         public static IOverlaySplashScreenHandle ShowOverlayForm(Control owner, OverlayWindowOptions options)
         {
             var panel = new Panel { Dock = DockStyle.Fill, BackColor = options.BackColor.IsEmpty ? SystemColors.Control : options.BackColor, Cursor = Cursors.WaitCursor };
+            // A custom painter decides whether the overlay is drawn (Handled: it is not).
+            if (options.CustomPainter != null)
+                panel.Paint += (s, e) => { var c = new OverlayWindowCustomDrawContext(); options.CustomPainter.Draw(c); if (c.Handled) panel.BackColor = owner.BackColor; };
             owner.Controls.Add(panel);
             panel.BringToFront();
             return new OverlayHandle(panel);
