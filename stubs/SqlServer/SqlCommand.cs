@@ -43,6 +43,8 @@ namespace Microsoft.Data.SqlClient
             if (Connection == null || Connection.State != ConnectionState.Open)
                 throw new InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.");
             string sql = CommandType == CommandType.StoredProcedure ? ProcedureText(CommandText) : CommandText;
+            sql = TableFromProcedure(sql);
+            sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
             string translated = TSql.Translate(sql, Connection.Database);
             var cmd = Connection.Inner.CreateCommand();
             cmd.CommandText = translated;
@@ -57,6 +59,33 @@ namespace Microsoft.Data.SqlClient
                 cmd.Parameters.Add(new SqliteParameter("@" + name, value));
             }
             return cmd;
+        }
+
+        /// <summary>
+        /// DECLARE @T TABLE (columns) INSERT INTO @T EXEC proc, then statements that read @T: the procedure's
+        /// rows become a common table expression with the table's column names.
+        /// </summary>
+        private string TableFromProcedure(string sql)
+        {
+            var m = Regex.Match(sql, @"^\s*DECLARE\s+@(\w+)\s+TABLE\s*\(", RegexOptions.IgnoreCase);
+            if (!m.Success) return sql;
+            int depth = 1, i = m.Index + m.Length;
+            while (i < sql.Length && depth > 0) { if (sql[i] == '(') depth++; else if (sql[i] == ')') depth--; i++; }
+            string cols = sql.Substring(m.Index + m.Length, i - 1 - m.Index - m.Length);
+            var names = new System.Collections.Generic.List<string>();
+            depth = 0;
+            for (int j = 0, start = 0; j <= cols.Length; j++)
+            {
+                if (j == cols.Length || (cols[j] == ',' && depth == 0)) { names.Add(cols.Substring(start, j - start).Trim().Split(' ', '\t', '\r', '\n')[0]); start = j + 1; }
+                else if (cols[j] == '(') depth++;
+                else if (cols[j] == ')') depth--;
+            }
+            string table = m.Groups[1].Value;
+            var e = Regex.Match(sql.Substring(i), @"^\s*INSERT\s+INTO\s+@" + table + @"\s+EXEC(UTE)?\s+([\w.\[\]]+)\s*;?", RegexOptions.IgnoreCase);
+            if (!e.Success) return sql;
+            string body = ProcedureText(e.Groups[2].Value).Trim().TrimEnd(';');
+            string rest = Regex.Replace(sql.Substring(i + e.Length), "@" + table + @"\b", "tbl_" + table, RegexOptions.IgnoreCase);
+            return "WITH tbl_" + table + " (" + string.Join(",", names) + ") AS (\n" + body + "\n) " + rest;
         }
 
         private string ProcedureText(string name)

@@ -38,6 +38,8 @@ namespace Microsoft.Data.SqlClient
         }
 
         public override string Database => Key("Initial Catalog", "Database");
+        /// <summary>The connection's Application Name (what APP_NAME() and sp_who2's ProgramName give).</summary>
+        internal string ApplicationName => Key("Application Name", "App");
         public override string DataSource => Key("Data Source", "Server", "Address", "Addr", "Network Address");
         public override int ConnectionTimeout => 15;
         public override string ServerVersion => "16.00.0000 (SQLite " + SqliteConnection.SQLiteVersion + " stand-in)";

@@ -41,4 +41,15 @@ Partial Public Class LanviVoTests
         Assert.Equal(0, count())
     End Sub
 
+    <Fact>
+    Public Sub Lock_HeldByAUserWithoutSession_IsReleasedAndTaken()
+        C_Data.ExecuteSQL("INSERT INTO USERS (KURZ) VALUES ('OTHER')")
+        C_Data.ExecuteSQL("INSERT INTO LOCK_USERS (ID_USERS, ID_ADR) VALUES (2, 42)")
+        ' sp_who2 lists no session of user 2: its lock is stale, goes, and user 1 locks the record.
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Dim holders As DataTable = C_Data.Table("SELECT ID_USERS FROM LOCK_USERS WHERE ID_ADR = 42")
+        Assert.Equal(1, holders.Rows.Count)
+        Assert.Equal(1, CInt(holders.Rows(0)(0)))
+    End Sub
+
 End Class
