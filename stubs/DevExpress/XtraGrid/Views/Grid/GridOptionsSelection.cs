@@ -1,9 +1,4 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsSelection.
-using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
-
 namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridOptionsSelection

@@ -8,7 +8,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowFooter { get; set; }
         public bool ShowPreview { get; set; }
         public bool ColumnAutoWidth { get; set; } = true;
-        public GroupFooterShowMode GroupFooterShowMode { get; set; }
+        public GroupFooterShowMode GroupFooterShowMode { get; set; } = GroupFooterShowMode.VisibleIfExpanded;
         public bool UseParentAutoScaleFactor { get; set; }
     }
 }
