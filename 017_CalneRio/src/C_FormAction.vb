@@ -125,7 +125,7 @@ Partial Public Class C_FormAction
             '------------------------------------------------------------------
             'Custom AddOns suchen und einbinden
             '------------------------------------------------------------------
-            Dim obj As Windows.Forms.Control
+            Dim obj As System.Windows.Forms.Control
             For Each obj In fForm.Controls
                 ucToolTip(obj)
             Next
@@ -305,7 +305,7 @@ Partial Public Class C_FormAction
         End If
     End Sub
 
-    Private Function GetUnlocalizedStrings(ControlParent As Windows.Forms.Control) As ArrayList
+    Private Function GetUnlocalizedStrings(ControlParent As System.Windows.Forms.Control) As ArrayList
 
         Dim RibbonButtons As New ArrayList
         Dim UnlocObjects As New ArrayList
@@ -332,7 +332,7 @@ Partial Public Class C_FormAction
             End If
         End If
 
-        For Each c As Windows.Forms.Control In CtlWithText
+        For Each c As System.Windows.Forms.Control In CtlWithText
             If CType(c.Parent, Object) Is Nothing OrElse Not CType(c.Parent, Object).GetType.FullName.StartsWith("WfpControlLib") Then
                 Dim cLabel As Object = c
                 If HasObjectProperty(c, "Caption") Then
@@ -926,7 +926,7 @@ Partial Public Class C_FormAction
         Return Nothing
     End Function
 
-    Private Sub ucToolTip(c As Windows.Forms.Control)
+    Private Sub ucToolTip(c As System.Windows.Forms.Control)
         If TypeOf c Is ObraBex.ucDate Then
 
             CType(c, ObraBex.ucDate).ShowFormToolTip(AddressOf Me.RunToolTipForm)
@@ -989,7 +989,7 @@ Partial Public Class C_FormAction
 
             c.ContextMenuStrip = cm
         Else
-            Dim cucontrol As Windows.Forms.Control
+            Dim cucontrol As System.Windows.Forms.Control
             '------------------------------------------------------------------
             '   Contextmenü für Form und Datenbankobjekte
             '------------------------------------------------------------------

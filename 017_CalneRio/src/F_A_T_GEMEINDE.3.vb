@@ -251,7 +251,7 @@ Partial Public Class F_A_T_GEMEINDE
         e.Allow = bbiClose.Enabled
     End Sub
 
-    Private Sub F_A_T_GEMEINDE_FormClosing(sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub F_A_T_GEMEINDE_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' An enabled Save button means there are unsaved edits. Yes saves, No discards, and Cancel
         ' keeps the form open.
         If bbiSpeichern.Enabled = True Then

@@ -174,7 +174,7 @@ Partial Public Class F_A_T_TableUni
 
 #Region "Form Events"
 
-    Private Sub F_FormClosing(sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub F_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Filters and find text are cleared before the layout is saved, so they are not stored
         ' with it.
         gvData.ClearColumnsFilter()

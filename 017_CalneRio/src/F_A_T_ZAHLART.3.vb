@@ -373,7 +373,7 @@ Partial Public Class F_A_T_ZAHLART
 #End Region
 #End Region
 
-    Private Sub rpgExport_CaptionButtonClick(sender As Object, e As RibbonPageGroupEventArgs) Handles rpgExport.CaptionButtonClick
+    Private Sub rpgExport_CaptionButtonClick(sender As Object, e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles rpgExport.CaptionButtonClick
         pmExport.ShowPopup(Control.MousePosition)
     End Sub
 

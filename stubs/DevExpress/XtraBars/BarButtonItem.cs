@@ -1,7 +1,16 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.BarButtonItem.
 using System;
+using System.ComponentModel;
 
 namespace DevExpress.XtraBars
 {
-    public class BarButtonItem : BarItem { }
+    public class BarButtonItem : BarItem
+    {
+        public BarButtonStyle ButtonStyle { get; set; }
+        /// <summary>The popup menu shown under the button; kept, a click raises ItemClick.</summary>
+        public PopupMenu DropDownControl { get; set; }
+        public bool ActAsDropDown { get; set; }
+        /// <summary>The pressed state of a check-style button.</summary>
+        public bool Down { get; set; }
+    }
 }

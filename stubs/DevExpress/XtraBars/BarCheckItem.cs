@@ -3,6 +3,15 @@ namespace DevExpress.XtraBars
 {
     public class BarCheckItem : BarItem
     {
-        public bool Checked { get; set; }
+        bool isChecked;
+        public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
+        public CheckBoxVisibility CheckBoxVisibility { get; set; }
+        public bool Checked
+        {
+            get { return isChecked; }
+            set { if (value == isChecked) return; isChecked = value; CheckedChanged?.Invoke(this, new ItemClickEventArgs(this, null)); }
+        }
+        /// <summary>Raised when Checked changes, by a click or in code.</summary>
+        public event ItemClickEventHandler CheckedChanged;
     }
 }

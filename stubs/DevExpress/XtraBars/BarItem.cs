@@ -18,6 +18,18 @@ namespace DevExpress.XtraBars
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
+        /// <summary>Never hides the item's button; the other values show it.</summary>
+        public BarItemVisibility Visibility { get => visibility; set { visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
+        private BarItemVisibility visibility = BarItemVisibility.Always;
+        public DevExpress.XtraBars.Ribbon.RibbonItemStyles RibbonStyle { get; set; }
+        public bool CausesValidation { get; set; }
+        public bool AllowTextClipping { get; set; } = true;
+        public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
+        public System.Guid CategoryGuid { get; set; }
+        public BarItemPaintStyle PaintStyle { get; set; }
+        public BarItemLinkAlignment Alignment { get; set; }
+        public string ShortcutKeyDisplayString { get; set; } = "";
+        public DevExpress.Utils.DefaultBoolean ShowItemShortcut { get; set; }
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip
         {

@@ -10,7 +10,9 @@ namespace DevExpress.XtraEditors
 {
     public class PictureEdit : PictureBox
     {
+        /// <summary>Raised when the image changes.</summary>
+        public event EventHandler EditValueChanged;
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
-        public object EditValue { get { return Image; } set { Image = value as Image; } }
+        public object EditValue { get { return Image; } set { Image = value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
     }
 }

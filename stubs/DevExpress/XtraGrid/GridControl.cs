@@ -160,6 +160,12 @@ namespace DevExpress.XtraGrid
         }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
+        protected override void OnKeyPress(KeyPressEventArgs e)
+        {
+            if (View != null) View.RaiseKeyPress(e);
+            if (!e.Handled) base.OnKeyPress(e);
+        }
+        public event ViewFocusEventHandler FocusedViewChanged;
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);

@@ -5,7 +5,26 @@ namespace DevExpress.XtraTab
 {
     public class XtraTabControl : TabControl
     {
+        XtraTabPage lastPage;
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
+        public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { SelectedTab = value; } }
+        public int SelectedTabPageIndex { get { return SelectedIndex; } set { SelectedIndex = value; } }
+        public event TabPageChangingEventHandler SelectedPageChanging;
+        public event TabPageChangedEventHandler SelectedPageChanged;
+        protected override void OnSelecting(TabControlCancelEventArgs e)
+        {
+            base.OnSelecting(e);
+            var args = new TabPageChangingEventArgs(lastPage, e.TabPage as XtraTabPage);
+            SelectedPageChanging?.Invoke(this, args);
+            if (args.Cancel) e.Cancel = true;
+        }
+        protected override void OnSelectedIndexChanged(System.EventArgs e)
+        {
+            base.OnSelectedIndexChanged(e);
+            var prev = lastPage;
+            lastPage = SelectedTabPage;
+            SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, lastPage));
+        }
     }
 }

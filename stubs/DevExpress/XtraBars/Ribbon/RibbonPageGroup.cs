@@ -13,5 +13,9 @@ namespace DevExpress.XtraBars.Ribbon
         public string Name { get; set; } = "";
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
+        public bool Visible { get; set; } = true;
+        /// <summary>Raised when the caption button of the group is clicked.</summary>
+        public event RibbonPageGroupEventHandler CaptionButtonClick;
+        public void PerformCaptionButtonClick() { CaptionButtonClick?.Invoke(this, new RibbonPageGroupEventArgs(this)); }
     }
 }

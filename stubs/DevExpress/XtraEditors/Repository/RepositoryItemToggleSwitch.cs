@@ -6,6 +6,7 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemToggleSwitch : RepositoryItem
     {
+        public event System.EventHandler Toggled;
         public HorzAlignment GlyphAlignment { get; set; }
         public string OnText { get; set; } = "On";
         public string OffText { get; set; } = "Off";

@@ -17,6 +17,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public event EventHandler DoubleClick;
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
+        public event System.Windows.Forms.KeyPressEventHandler KeyPress;
+        protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         /// <summary>Called by the grid when its data source or view changes.</summary>
         protected internal virtual void OnDataSourceChanged() { }
         public void BeginInit() { }

@@ -110,6 +110,27 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         public event FocusedRowChangedEventHandler FocusedRowChanged;
+        /// <summary>Raised before the focus leaves a row; a handler may refuse it.</summary>
+        public event RowAllowEventHandler BeforeLeaveRow;
+        /// <summary>Raised when the view gets a new data source.</summary>
+        public event EventHandler RowCountChanged;
+        protected internal override void OnDataSourceChanged() { base.OnDataSourceChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty); }
+        public event ValidateRowEventHandler ValidateRow;
+        public event InvalidRowExceptionEventHandler InvalidRowException;
+        /// <summary>Raises ValidateRow for a row, then InvalidRowException when a handler found it invalid; true when valid.</summary>
+        public bool ValidateRowData(int rowHandle)
+        {
+            var e = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
+            ValidateRow?.Invoke(this, e);
+            if (!e.Valid) InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(rowHandle, e.Row, e.ErrorText));
+            return e.Valid;
+        }
+        public event CancelEventHandler ShowingEditor;
+        public event EventHandler ShownEditor;
+        public event EventHandler HiddenEditor;
+        public event CellValueChangedEventHandler CellValueChanged;
+        public event CellValueChangedEventHandler CellValueChanging;
+        public event EventHandler ColumnFilterChanged;
         /// <summary>The focused row, as the grid reports it.</summary>
         public int FocusedRowHandle
         {
@@ -118,6 +139,9 @@ namespace DevExpress.XtraGrid.Views.Base
             {
                 if (RowCount == 0) value = 0; else value = Math.Max(0, Math.Min(RowCount - 1, value));
                 if (value == focusedRowHandle) return;
+                var leave = new RowAllowEventArgs(focusedRowHandle, true);
+                BeforeLeaveRow?.Invoke(this, leave);
+                if (!leave.Allow) return;
                 int prev = focusedRowHandle;
                 focusedRowHandle = value;
                 if (GridControl != null) GridControl.FocusRow(value);

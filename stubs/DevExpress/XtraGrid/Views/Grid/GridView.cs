@@ -74,6 +74,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
 
         public event PopupMenuShowingEventHandler PopupMenuShowing;
+        public event InitNewRowEventHandler InitNewRow;
+        public event RowAllowEventHandler GroupRowCollapsing;
+        public event EventHandler EndSorting;
+        public event RowStyleEventHandler RowStyle;
+        public event RowCellCustomDrawEventHandler CustomDrawCell;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
         internal GridViewMenu RaiseColumnMenu(GridColumn column)

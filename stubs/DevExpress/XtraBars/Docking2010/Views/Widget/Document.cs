@@ -9,5 +9,9 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public Control Control { get; set; }
         public Control MaximizedControl { get; set; }
         public string Caption { get; set; }
+        public event System.EventHandler Maximized;
+        public event System.EventHandler Restored;
+        internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }
+        internal void RaiseRestored() { Restored?.Invoke(this, System.EventArgs.Empty); }
     }
 }

@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.BarEditItem.
+using System;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraBars
+{
+    /// <summary>A bar item holding an editor's value.</summary>
+    public class BarEditItem : BarItem
+    {
+        object editValue;
+        public RepositoryItem Edit { get; set; }
+        public int EditWidth { get; set; }
+        public event EventHandler EditValueChanged;
+        public object EditValue
+        {
+            get { return editValue; }
+            set { if (Equals(value, editValue)) return; editValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); }
+        }
+    }
+}

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.BarStaticItem.
+using DevExpress.Utils;
+
+namespace DevExpress.XtraBars
+{
+    public class BarStaticItem : BarItem
+    {
+        public AppearanceObject ItemAppearance { get; } = new AppearanceObject();
+    }
+}

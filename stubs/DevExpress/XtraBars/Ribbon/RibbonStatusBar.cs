@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonStatusBar.
+using System.ComponentModel;
+using System.Windows.Forms;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    /// <summary>The status bar under a ribbon form: a status strip that shows its item links.</summary>
+    public class RibbonStatusBar : StatusStrip
+    {
+        public RibbonControl Ribbon { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+    }
+}

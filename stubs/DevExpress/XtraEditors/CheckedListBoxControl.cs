@@ -1,0 +1,41 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.CheckedListBoxControl.
+using System;
+using System.Collections;
+using System.ComponentModel;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Controls;
+
+namespace DevExpress.XtraEditors
+{
+    /// <summary>A checked list box over CheckedListBoxItem items or a data source (DisplayMember/ValueMember).</summary>
+    public class CheckedListBoxControl : CheckedListBox
+    {
+        public new event DevExpress.XtraEditors.Controls.ItemCheckEventHandler ItemCheck;
+        public event ItemCheckingEventHandler ItemChecking;
+        public bool HotTrackSelectMode { get; set; }
+        public bool ReadOnly { get; set; }
+        public string CheckMember { get; set; } = "";
+        public int ItemCount { get { return Items.Count; } }
+        public object GetItem(int index) { return index >= 0 && index < Items.Count ? Items[index] : null; }
+        public object GetItemValue(int index)
+        {
+            var item = GetItem(index);
+            if (item is CheckedListBoxItem c) return c.Value;
+            if (item != null && !string.IsNullOrEmpty(ValueMember)) return FilterItemOnProperty(item, ValueMember);
+            return item;
+        }
+        protected override void OnItemCheck(System.Windows.Forms.ItemCheckEventArgs ice)
+        {
+            if (ReadOnly) { ice.NewValue = ice.CurrentValue; return; }
+            var e = new ItemCheckingEventArgs(ice.Index, ice.NewValue, ice.CurrentValue);
+            ItemChecking?.Invoke(this, e);
+            if (e.Cancel) { ice.NewValue = ice.CurrentValue; return; }
+            ice.NewValue = e.NewValue;
+            base.OnItemCheck(ice);
+            if (Items[ice.Index] is CheckedListBoxItem c) c.CheckState = ice.NewValue;
+            var index = ice.Index; var state = ice.NewValue;
+            BeginInvokeIfHandle(() => ItemCheck?.Invoke(this, new DevExpress.XtraEditors.Controls.ItemCheckEventArgs(index, state)));
+        }
+        void BeginInvokeIfHandle(Action a) { if (IsHandleCreated) BeginInvoke(a); else a(); }
+    }
+}

@@ -1,0 +1,55 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.RadioGroup.
+using System;
+using System.ComponentModel;
+using System.Windows.Forms;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    /// <summary>A panel of radio buttons, one for each item of Properties.Items; EditValue is the checked item's value.</summary>
+    public class RadioGroup : Panel
+    {
+        int selectedIndex = -1;
+        bool filling;
+        public RadioGroup() { Properties.Items.Changed += (s, e) => Fill(); }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RepositoryItemRadioGroup Properties { get; } = new RepositoryItemRadioGroup();
+        public object MenuManager { get; set; }
+        public event EventHandler SelectedIndexChanged;
+        public event EventHandler EditValueChanged;
+        public int SelectedIndex
+        {
+            get { return selectedIndex; }
+            set
+            {
+                if (value < -1 || value >= Properties.Items.Count) value = -1;
+                if (value == selectedIndex) return;
+                selectedIndex = value;
+                filling = true;
+                for (int i = 0; i < Controls.Count; i++) ((RadioButton)Controls[i]).Checked = i == value;
+                filling = false;
+                SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
+                EditValueChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+        public object EditValue
+        {
+            get { return selectedIndex >= 0 ? Properties.Items[selectedIndex].Value : null; }
+            set { SelectedIndex = Properties.Items.GetItemIndexByValue(value); }
+        }
+        void Fill()
+        {
+            Controls.Clear();
+            int y = 0;
+            for (int i = 0; i < Properties.Items.Count; i++)
+            {
+                var item = Properties.Items[i];
+                int index = i;
+                var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, Top = y, Left = 2, AutoSize = true, Checked = i == selectedIndex };
+                rb.CheckedChanged += (s, e) => { if (!filling && rb.Checked && !Properties.ReadOnly) SelectedIndex = index; };
+                Controls.Add(rb);
+                y += 22;
+            }
+        }
+    }
+}

@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.ViewFocusEventHandler.
+namespace DevExpress.XtraGrid
+{
+    public delegate void ViewFocusEventHandler(object sender, ViewFocusEventArgs e);
+}

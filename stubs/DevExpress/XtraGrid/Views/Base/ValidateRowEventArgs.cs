@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs.
+using System;
+
+namespace DevExpress.XtraGrid.Views.Base
+{
+    public class ValidateRowEventArgs : EventArgs
+    {
+        public ValidateRowEventArgs(int rowHandle, object row) { RowHandle = rowHandle; Row = row; }
+        public int RowHandle { get; }
+        public object Row { get; }
+        public bool Valid { get; set; } = true;
+        public string ErrorText { get; set; } = "";
+    }
+}
