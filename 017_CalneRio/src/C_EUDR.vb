@@ -862,7 +862,7 @@ Public Class C_EUDR
         C_MssgBox.Meldung("IN-G1-20{" & cntGETInfo & "}", ucMssgBoxTyp.Info)
         Return bRet
     End Function
-    Private Shared Function service_getConfiguration(IdKopf As Integer) As Models.EUDR.EudrServiceConfig
+    Private Shared Function service_getConfiguration(IdKopf As Integer) As SoltaRo.Models.EUDR.EudrServiceConfig
         ' EUDR_URL is the endpoint placed in the configuration. OBNEZO_WEBAPI_URL, checked by the
         ' callers, is passed separately to C_EudrService.
         Dim serviceUrl As String = LanviVo.C_Optionen.GetText("EUDR_URL")
@@ -897,7 +897,7 @@ Public Class C_EUDR
             Return Nothing
         End If
 
-        Return New Models.EUDR.EudrServiceConfig With {
+        Return New SoltaRo.Models.EUDR.EudrServiceConfig With {
             .AuthKey = credentials.Item3, .Username = credentials.Item2, .ServiceUrl = serviceUrl, .ServiceVersion = serviceVersion,
             .WebServiceClientId = webServiceClientId}
     End Function

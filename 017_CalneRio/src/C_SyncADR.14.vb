@@ -13,7 +13,6 @@ Imports System.ComponentModel.DataAnnotations
 Imports WfpLocCore
 
 Partial Public Class C_SyncADR
-    Public ReadOnly Property GetTimeImport As Date
 #Region "Import Delete"
     Public Function SyncTableDATA_DEL(ObneZo_ADR As XDocument, ByRef strMsg As String, ByRef strSQL As String, LogImpExp As C_LogImpExp) As Boolean
         Dim blnOK As Boolean = False

@@ -2,7 +2,6 @@ Imports System
 Imports System.Globalization
 Imports System.Windows.Forms
 
-Imports LanreTo = LanreTo.C_Users
 
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors
@@ -19,10 +18,7 @@ Imports DevExpress.Utils
 Imports DevExpress.Utils.Extensions
 Imports DevExpress.XtraTreeList
 
-Imports LanviVo = CalbeTra.C_CommG
 Imports MidetorCommFrmCore = JalviVia.C_CommFrm
-Imports DorlaVex = JalviVia.C_DAL
-Imports ValvaLia = ObraBex.C_CDxC
 
 Imports DevExpress.XtraVerticalGrid
 Imports DevExpress.XtraVerticalGrid.Rows
@@ -37,7 +33,6 @@ Imports Newtonsoft.Json.Linq
 Imports MidetorLocCore = CalbeTra.C_Loc
 Imports DevExpress.XtraRichEdit.API.Native
 Imports DevExpress.XtraEditors.ListBoxControl.ListBoxNativeControl
-Imports GalleZa = CalbeTra.C_Geo
 Imports DevExpress.XtraRichEdit.Layout.Engine
 
 Partial Public Class C_SyncADR

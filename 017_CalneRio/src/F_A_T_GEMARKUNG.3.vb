@@ -24,7 +24,7 @@ Partial Public Class F_A_T_GEMARKUNG
 
     ' KOM - GEO
 
-    Private Function Run(ByRef pIdTGemarkung As String, ByVal pIdAdr As String) As Boolean
+    Private Overloads Function Run(ByRef pIdTGemarkung As String, ByVal pIdAdr As String) As Boolean
         IdTGemarkung = pIdTGemarkung
         IdAdr = pIdAdr
 

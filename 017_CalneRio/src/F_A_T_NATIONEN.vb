@@ -79,7 +79,7 @@ Partial Public Class F_A_T_NATIONEN
     Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
 
     Private bolReadOnly As Boolean
-    Private gvMenu As C_GridView_Menu
+    Private gvMenu As JalviVia.C_GridView_Menu
 
     ''' <summary>
     ''' InitializeComponent must run before any other code touches the controls, because every

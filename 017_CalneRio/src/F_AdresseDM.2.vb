@@ -29,7 +29,6 @@ Imports MidetorNGgcLogistikJALVEVIA
 Imports ObneZoServices
 Imports ObneZoStatistic
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class F_AdresseDM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

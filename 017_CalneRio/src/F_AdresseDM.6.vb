@@ -145,13 +145,7 @@ Partial Public Class F_AdresseDM
 #Region "Doc Control"
 
     Friend WithEvents _
-        docAnspr As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        docZuAdr As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        docWB As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        docQuasator As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        docLohn As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        docFoerderung As DevExpress.XtraBars.Docking2010.Views.Widget.Document,
-        wvAdr As DevExpress.XtraBars.Docking2010.Views.Widget.WidgetView
+        docAnspr As DevExpress.XtraBars.Docking2010.Views.Widget.Document
 
     Private Function AllowMaximized(ByRef doc As DevExpress.XtraBars.Docking2010.Views.Widget.Document) As Boolean
         ' Any other document can always be maximised. Each call queries the categories again.

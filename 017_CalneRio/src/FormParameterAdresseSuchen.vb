@@ -8,6 +8,12 @@ Public Class FormParameterAdresseSuchen
 
     'Source
     Public Property AppType As MidetorAPPTyp
+    Public Property AclID As Integer
+    Public Property IsReadOnly As Boolean
+    Public Property IdAdr As Integer
+    Public Property TypSQL As String
+    Public Property ColorSQL As String = ""
+    Public Property IdsWhere As String = ""
 
     'Columns
     Public Property FillFields As enuCommActions_Filter
@@ -29,3 +35,13 @@ Public Class FormParameterAdresseSuchen
     ''' </summary>
     Public Property NurSync_KZ As Boolean?
 End Class
+
+''' <summary>The source application of an address search; only the unset value is used.</summary>
+Public Enum MidetorAPPTyp
+    None = 0
+End Enum
+
+''' <summary>Which columns/addresses a search fills; only the unset value is used.</summary>
+Public Enum enuCommActions_Filter
+    None = 0
+End Enum

@@ -24,7 +24,6 @@ Partial Public Class ucAdr1
     Private ReadOnly m_AiFilled As New HashSet(Of String)
 #End Region
 
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     ''' <summary>Konstruktor, übernimmt die FormParameter</summary>
     ''' <param name="pfrmParameter">FormParameter für dieses Form</param>

@@ -112,7 +112,7 @@ Public Class ucAdr3
         EnableButtons(IdAdr <> 0)
     End Sub
 
-    Public Function Closing() As Boolean Implements LanreTo.IAdrTabControls.Closing
+    Public Function Closing() As Boolean Implements IAdrTabControls.Closing
         Return True
     End Function
 

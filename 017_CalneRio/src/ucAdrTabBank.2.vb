@@ -18,7 +18,6 @@ Partial Public Class ucAdrTabBank
 
     Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
 
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     Public Sub New(ByVal pfrmParameter As C_AdrFormParameter)
 

@@ -16,7 +16,7 @@ Partial Public Class ucAdrTabBelege
     Dim _AdrTab As String = "" 'Der zugehörige Adress-Tab
 
     'Version: 13.10.2024       Erstellung
-    Public Sub New(ByVal pfrmParameter As LanreTo.C_AdrFormParameter)
+    Public Sub New(ByVal pfrmParameter As C_AdrFormParameter)
         InitializeComponent()
         frmParameter = pfrmParameter
         ' Rights are read once at construction. The setter can later replace this local flag.

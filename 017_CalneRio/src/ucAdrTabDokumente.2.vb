@@ -11,7 +11,6 @@ Partial Public Class ucAdrTabDokumente
     Private WithEvents pmReport As DevExpress.XtraBars.PopupMenu
     Private WithEvents pmExport As DevExpress.XtraBars.PopupMenu
 
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     Public Sub New(ByVal pfrmParameter As C_AdrFormParameter)
         InitializeComponent()

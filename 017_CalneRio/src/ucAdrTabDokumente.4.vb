@@ -8,7 +8,6 @@ Partial Public Class ucAdrTabDokumente
 Inherits DevExpress.XtraEditors.XtraUserControl
 Implements IAdrTabControls
 
-    Public Property IdAdr As Integer Implements IAdrTabControls.IdAdr
 
     Private Function GetIdAdrText() As String
         Return CStr(IdAdr)

@@ -73,7 +73,6 @@ Partial Public Class ucAdrTabEUDR
     Public Event OnButtonCancelEditClick As IAdrTabControls.OnButtonCancelEditClickEventHandler Implements IAdrTabControls.OnButtonCancelEditClick
     Public Event OnButtonCloseClick As IAdrTabControls.OnButtonCloseClickEventHandler Implements IAdrTabControls.OnButtonCloseClick
     Public Event OnButtonSaveClick As IAdrTabControls.OnButtonSaveClickEventHandler Implements IAdrTabControls.OnButtonSaveClick
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     Private frmParameter As C_AdrFormParameter
 

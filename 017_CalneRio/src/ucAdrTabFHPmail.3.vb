@@ -15,7 +15,6 @@ Partial Public Class ucAdrTabFHPmail
     Private _IsReadOnly As Boolean = False
     Private _AdrTab As String = ""
     Private _IsChanged As Boolean = False
-    Public Event OnCustomAction As LanreTo.DataAction Implements IAdrTabControls.OnCustomAction
 
     '------------Constructor---------------------------------------------
     Public Sub New(pfrmParameter As C_AdrFormParameter)

@@ -19,7 +19,6 @@ Partial Public Class ucAdrTabFoerderung
 
     Public Event OnButtonCloseClick As IAdrTabControls.OnButtonCloseClickEventHandler Implements IAdrTabControls.OnButtonCloseClick
     Public Event OnButtonSaveClick As IAdrTabControls.OnButtonSaveClickEventHandler Implements IAdrTabControls.OnButtonSaveClick
-    Public Event OnCustomAction As LanreTo.DataAction Implements IAdrTabControls.OnCustomAction
 
     Public Sub New(ByVal pfrmParameter As C_AdrFormParameter)
 

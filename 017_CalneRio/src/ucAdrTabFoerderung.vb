@@ -92,7 +92,7 @@ Partial Public Class ucAdrTabFoerderung
     ''' </summary>
     Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
-    Dim frmParameter As Gen.C_AdrFormParameter
+    Dim frmParameter As C_AdrFormParameter
     ''' <summary>
     ''' ColString is a Visual Basic Collection, which is indexed from 1, not 0. It stays Nothing
     ''' until it is created, so any use must follow its construction.

@@ -26,7 +26,6 @@ Partial Public Class ucAdrTabGebuhren
     Private _AdrTab As String = ""
     Private _IsChanged As Boolean = False
 
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     Public Sub New(ByVal pfrmParameter As C_AdrFormParameter)
         ' This call is required by the designer.

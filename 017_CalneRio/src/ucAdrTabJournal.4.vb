@@ -20,7 +20,6 @@ Partial Public Class ucAdrTabJournal
 
 #Region "Declarations"
 
-    Public Property IdAdr As Integer Implements IAdrTabControls.IdAdr
 
     Private Sub gvJournal_RowCountChanged(sender As Object, e As EventArgs) Handles gvJournal.RowCountChanged
         ' When the row set changes and a row is focused, the focused-row handling runs again.
@@ -285,7 +284,6 @@ Partial Public Class ucAdrTabJournal
         Return CType(gvJournal.GetDetailView(rowHandle, relationIndex), GridView)
     End Function
 
-    Public Property IsReadOnly As Boolean Implements IAdrTabControls.IsReadOnly
 
 #End Region
 
@@ -539,7 +537,6 @@ Partial Public Class ucAdrTabJournal
 
 #End Region
 
-    Public Property AdrTab As String Implements IAdrTabControls.AdrTab
 
 
 End Class

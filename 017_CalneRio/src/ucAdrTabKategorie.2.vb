@@ -15,7 +15,6 @@ Partial Public Class ucAdrTabKategorie
     Private WithEvents tlGruppe As DevExpress.XtraTreeList.TreeList
     Private WithEvents tlcGruppe As DevExpress.XtraTreeList.Columns.TreeListColumn
 
-    Public Event OnCustomAction As LanreTo.DataAction Implements IAdrTabControls.OnCustomAction
 
     Private _Id_Adr As Integer = 0
     Private _IsReadOnly As Boolean = False

@@ -13,7 +13,6 @@ Partial Public Class ucAdrTabLohn
     Implements IAdrTabControls
 
     Public Event OnButtonSaveClick As IAdrTabControls.OnButtonSaveClickEventHandler Implements IAdrTabControls.OnButtonSaveClick
-    Public Event OnCustomAction As LanreTo.DataAction Implements IAdrTabControls.OnCustomAction
 
     '--> alle Parameter welche Form + Produkt zu offen machen mir fähnlich
 

@@ -17,7 +17,6 @@ Partial Public Class ucAdrTabZugeordAdr
     Inherits XtraUserControl
     Implements IAdrTabControls
 
-    Public Event OnCustomAction As DataAction Implements IAdrTabControls.OnCustomAction
 
     Public Sub New(pfrmParameter As C_AdrFormParameter)
         InitializeComponent()
