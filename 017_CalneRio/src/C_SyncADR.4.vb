@@ -21,7 +21,6 @@ Imports SoltaRo
 Partial Public Class C_SyncADR
 
 
-    Public ReadOnly Property GetTimeImport As Date
 
     ''' <summary>
     ''' Imports the fees of the XML whose ID_ADR equals the address GUID. It returns True when all
