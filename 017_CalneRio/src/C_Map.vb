@@ -124,9 +124,9 @@ Public Class C_Map
             Dim res4 = From x In res3(j).Descendants Where x.Name.LocalName = "defaults"
             If res4.Any Then
                 For i = 0 To res4.Elements.Count - 1
-                    If Not res4.Elements(i).Attribute("field") Is Nothing Then
-                        If res4.Elements(i).Attribute("field").Value = "ID_USERS" Then res4.Elements(i).Attribute("expression").Value = C_SharedData.ID_User
-                        If res4.Elements(i).Attribute("field").Value = "ID_USERS_ANDERUNG" Then res4.Elements(i).Attribute("expression").Value = C_SharedData.ID_User
+                    If Not res4.Elements.ElementAt(i).Attribute("field") Is Nothing Then
+                        If res4.Elements.ElementAt(i).Attribute("field").Value = "ID_USERS" Then res4.Elements.ElementAt(i).Attribute("expression").Value = C_SharedData.ID_User
+                        If res4.Elements.ElementAt(i).Attribute("field").Value = "ID_USERS_ANDERUNG" Then res4.Elements.ElementAt(i).Attribute("expression").Value = C_SharedData.ID_User
                     End If
                 Next
 

@@ -30,7 +30,7 @@ Imports Newtonsoft.Json
 Imports System.Text.Encoding
 Imports System.ServiceModel
 Imports Newtonsoft.Json.Linq
-Imports MidetorLocCore = CalbeTra.C_Loc
+Imports MidetorLocCore = WfpLocCore.C_Loc
 Imports DevExpress.XtraRichEdit.API.Native
 Imports DevExpress.XtraEditors.ListBoxControl.ListBoxNativeControl
 Imports DevExpress.XtraRichEdit.Layout.Engine

@@ -137,7 +137,7 @@ namespace GMap.NET.MapProviders
         public override string Name { get { return "DEBasemapMap"; } }
     }
 
-    public static class GMapProviders
+    public static partial class GMapProviders
     {
         public static readonly EmptyProvider EmptyProvider = EmptyProvider.Instance;
         public static readonly OpenStreetMapProvider OpenStreetMap = OpenStreetMapProvider.Instance;

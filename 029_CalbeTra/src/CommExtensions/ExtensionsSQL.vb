@@ -22,6 +22,7 @@ Namespace CommExtensions
                 Return "N'" + strField.Replace("'", "''") + "'"
             End If
         End Function
+        <Extension()>
         Public Function ToSQL(ByVal bolField As Boolean) As String
             If bolField = True Then
                 Return "1"
@@ -92,6 +93,7 @@ Namespace CommExtensions
         Public Function ToSQL(intField As Integer) As String
             Return Convert.ToString(intField.ToString)
         End Function
+        <Extension()>
         Public Function ToSQL(intField As Integer?) As String
             If intField Is Nothing Then
                 Return "NULL"
