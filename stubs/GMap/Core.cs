@@ -108,6 +108,8 @@ namespace GMap.NET
         public MapRoute(string name) { Name = name; Points = new List<PointLatLng>(); }
         public MapRoute(IEnumerable<PointLatLng> points, string name) { Name = name; Points = new List<PointLatLng>(points); }
         public string Name { get; set; }
+        /// <summary>The customised build's info text of a polygon or route (kept, not drawn).</summary>
+        public string TextPolygon { get; set; }
         public List<PointLatLng> Points { get; private set; }
         public double Distance
         {

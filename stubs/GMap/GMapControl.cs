@@ -289,7 +289,7 @@ namespace GMap.NET.WindowsForms
                         UpdateMarkerLocalPosition(m);
                         m.OnRender(g);
                         if (!string.IsNullOrEmpty(m.ToolTipText) && (m.ToolTipMode == MarkerTooltipMode.Always || (m.ToolTipMode == MarkerTooltipMode.OnMouseOver && m.IsMouseOver)))
-                            g.DrawString(m.ToolTipText, Font, Brushes.Black, m.LocalArea.Right + 2, m.LocalArea.Top);
+                            g.DrawString(m.ToolTipText, m.ToolTip != null ? m.ToolTip.Font : Font, Brushes.Black, m.LocalArea.Right + 2, m.LocalArea.Top);
                     }
             }
             if (ShowCenter)

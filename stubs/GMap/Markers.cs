@@ -11,7 +11,7 @@ namespace GMap.NET.WindowsForms.Markers
         green_pushpin, green_big_go, green_small_start, yellow, yellow_small, yellow_dot, yellow_big_pause, yellow_pushpin,
         lightblue, lightblue_dot, lightblue_pushpin, orange, orange_small, orange_dot, orange_mountain, pink, pink_dot,
         pink_pushpin, purple, purple_small, purple_dot, purple_pushpin, red, red_small, red_dot, red_pushpin, red_big_stop,
-        black_small, white_small, small_gray, small_purple
+        black_small, white_small, small_gray, small_purple, lightblue1Pushpin
     }
 
     public class GMarkerGoogle : GMapMarker
@@ -23,7 +23,8 @@ namespace GMap.NET.WindowsForms.Markers
         }
         public GMarkerGoogle(PointLatLng p, Bitmap bitmap) : base(p) { Type = GMarkerGoogleType.none; SetBitmap(bitmap); }
 
-        public GMarkerGoogleType Type { get; private set; }
+        GMarkerGoogleType type;
+        public GMarkerGoogleType Type { get { return type; } set { type = value; if (value != GMarkerGoogleType.none) SetBitmap(GetIcon(value)); } }
         public Bitmap Bitmap { get; private set; }
 
         void SetBitmap(Bitmap b)
@@ -93,6 +94,13 @@ namespace GMap.NET.WindowsForms.Markers
         public string Text { get; set; }
         public Font Font { get; set; }
         public Brush TextBrush { get; set; }
-        public override void OnRender(Graphics g) { g.DrawString(Text ?? "", Font, TextBrush, LocalArea.Location); }
+        public static readonly Brush DefaultFill = new SolidBrush(Color.FromArgb(155, Color.White));
+        /// <summary>Background behind the text.</summary>
+        public Brush Fill { get; set; } = DefaultFill;
+        public override void OnRender(Graphics g)
+        {
+            if (Fill != null) g.FillRectangle(Fill, LocalArea);
+            g.DrawString(Text ?? "", Font, TextBrush, LocalArea.Location);
+        }
     }
 }

@@ -57,7 +57,10 @@ namespace GMap.NET.WindowsForms
         public GMapOverlay Overlay { get; internal set; }
         public PointLatLng Position { get { return position; } set { position = value; if (Overlay != null && Overlay.Control != null) Overlay.Control.Invalidate(); } }
         public object Tag { get; set; }
-        public string ToolTipText { get; set; }
+        string toolTipText;
+        /// <summary>Setting a text gives the marker a tooltip object (font, format), as GMap.NET does.</summary>
+        public string ToolTipText { get { return toolTipText; } set { toolTipText = value; if (ToolTip == null && !string.IsNullOrEmpty(value)) ToolTip = new ToolTips.GMapToolTip(this); } }
+        public ToolTips.GMapToolTip ToolTip { get; set; }
         public MarkerTooltipMode ToolTipMode { get; set; }
         public bool IsVisible { get; set; }
         public bool IsHitTestVisible { get; set; }
