@@ -58,7 +58,7 @@ Public Class ucGridHelp
         nbcSettings.OptionsNavPane.NavPaneState = DevExpress.XtraNavBar.NavPaneState.Collapsed
         ' Product names containing "GALBEVIK" get a filtering find panel with highlighting and no
         ' settings panel.
-        If Application.ProductName.ToUpper.Contains("GALBEVIK", StringComparison.CurrentCultureIgnoreCase) Then
+        If Application.ProductName.ToUpper.Contains("GALBEVIK") Then
             gvHelp.OptionsFind.Behavior = FindPanelBehavior.Filter
             gvHelp.OptionsFind.Condition = FilterCondition.Like
             gvHelp.OptionsFind.ParserKind = CType(4, FindPanelParserKind)
@@ -235,6 +235,13 @@ Public Class ucGridHelp
             getModel = getModel + If(getModel = "", "", ";") + CStr(gvHelp.Columns(i).Width)
         Next
     End Function
+    ' Written from GridHelp's handler (New adds it): the column header menu resets the column widths.
+    Private Sub gvMain_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+        If e.MenuType = GridMenuType.Column Then
+            e.Menu.Items.Clear()
+            e.Menu.Items.Add(New DevExpress.Utils.Menu.DXMenuItem("Auf ursprüngliche Größe und Stellung zurücksetzen.", Sub() defaulPositionSize()))
+        End If
+    End Sub
     Private Sub gvHelp_DoubleClick(sender As Object, e As EventArgs) Handles gvHelp.DoubleClick
         Dim view As GridView = sender
         Dim pt As Point = view.GridControl.PointToClient(Control.MousePosition)

@@ -18,7 +18,8 @@ namespace DevExpress.XtraBars
         public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
         private BarItemVisibility _visibility = BarItemVisibility.Always;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public ImageOptions ImageOptions { get; } = new ImageOptions();
+        public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
+        public bool CausesValidation { get; set; }
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>

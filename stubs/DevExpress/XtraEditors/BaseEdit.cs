@@ -8,5 +8,8 @@ namespace DevExpress.XtraEditors
 {
     public class BaseEdit : TextBox
     {
+        public virtual object EditValue { get; set; }
+        /// <summary>The layout control or style controller whose look the editor takes (not drawn).</summary>
+        public object StyleController { get; set; }
     }
 }

@@ -20,6 +20,7 @@ namespace DevExpress.XtraEditors
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         /// <summary>The check state as a Boolean; Nothing or DBNull is unchecked.</summary>
         [Bindable(true)]
+        public object StyleController { get; set; }
         public object EditValue { get => Checked; set => Checked = value != null && !(value is DBNull) && Convert.ToBoolean(value); }
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;

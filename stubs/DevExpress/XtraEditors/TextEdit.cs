@@ -31,7 +31,7 @@ namespace DevExpress.XtraEditors
         public bool IsModified { get; set; }
         /// <summary>The value; setting it shows its display text and raises EditValueChanging/EditValueChanged.</summary>
         [DefaultValue(null), Bindable(true)]
-        public virtual object EditValue
+        public override object EditValue
         {
             get { return editValue; }
             set { SetEditValue(value, true); }

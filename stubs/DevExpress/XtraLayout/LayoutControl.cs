@@ -6,7 +6,38 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraLayout
 {
-    public class LayoutControl : Panel
+    /// <summary>A panel that places each item's control in the item's bounds (group locations add up).</summary>
+    public class LayoutControl : Panel, ISupportInitialize
     {
+        private LayoutControlGroup root;
+        public bool AllowCustomization { get; set; } = true;
+        public LayoutOptionsCustomizationForm OptionsCustomizationForm { get; } = new LayoutOptionsCustomizationForm();
+        public LayoutOptionsView OptionsView { get; } = new LayoutOptionsView();
+        public LayoutControlGroup Root { get { return root; } set { root = value; PerformLayout(); } }
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            base.OnLayout(e);
+            if (root != null) Place(root, Point.Empty);
+        }
+        private static void Place(LayoutControlGroup group, Point origin)
+        {
+            foreach (BaseLayoutItem item in group.Items)
+            {
+                Point at = new Point(origin.X + item.Location.X, origin.Y + item.Location.Y);
+                LayoutControlItem ci = item as LayoutControlItem;
+                if (ci != null && ci.Control != null)
+                {
+                    int textHeight = ci.TextVisible && ci.TextLocation == DevExpress.Utils.Locations.Top ? ci.TextSize.Height : 0;
+                    int textWidth = ci.TextVisible && ci.TextLocation != DevExpress.Utils.Locations.Top ? ci.TextSize.Width : 0;
+                    ci.Control.Bounds = new Rectangle(at.X + ci.Padding.Left + textWidth, at.Y + ci.Padding.Top + textHeight,
+                        Math.Max(0, item.Size.Width - ci.Padding.Left - ci.Padding.Right - textWidth),
+                        Math.Max(0, item.Size.Height - ci.Padding.Top - ci.Padding.Bottom - textHeight));
+                }
+                LayoutControlGroup g = item as LayoutControlGroup;
+                if (g != null) Place(g, at);
+            }
+        }
+        public void BeginInit() { }
+        public void EndInit() { PerformLayout(); }
     }
 }

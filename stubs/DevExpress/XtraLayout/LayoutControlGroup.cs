@@ -1,12 +1,15 @@
 // Stand-in for the DevExpress library: DevExpress.XtraLayout.LayoutControlGroup.
-using System;
-using System.ComponentModel;
-using System.Drawing;
-using System.Windows.Forms;
+using System.Collections.Generic;
+using DevExpress.Utils;
 
 namespace DevExpress.XtraLayout
 {
     public class LayoutControlGroup : BaseLayoutItem
     {
+        public List<BaseLayoutItem> Items { get; } = new List<BaseLayoutItem>();
+        public GroupStyle GroupStyle { get; set; }
+        public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
+        public bool GroupBordersVisible { get; set; } = true;
     }
+
 }

@@ -1,12 +1,11 @@
 // Stand-in for the DevExpress library: DevExpress.XtraNavBar.NavBarGroupControlContainer.
-using System;
-using System.ComponentModel;
-using System.Drawing;
 using System.Windows.Forms;
+using DevExpress.Utils;
 
 namespace DevExpress.XtraNavBar
 {
     public class NavBarGroupControlContainer : Panel
     {
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
     }
 }

@@ -19,6 +19,10 @@ namespace DevExpress.XtraBars.Ribbon
         public ImageOptions ApplicationButtonImageOptions { get; } = new ImageOptions();
         public BarAndDockingController Controller { get; set; }
         public BarItem ExpandCollapseItem { get; } = new BarButtonItem();
+        public BarItem SearchEditItem { get; } = new BarButtonItem();
+        public RibbonStatusBar StatusBar { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public DevExpress.XtraGrid.GridControl.RepositoryItemList RepositoryItems { get; } = new DevExpress.XtraGrid.GridControl.RepositoryItemList();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public new RibbonBarItems Items => _items;
         /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>

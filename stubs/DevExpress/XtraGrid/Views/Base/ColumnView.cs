@@ -24,7 +24,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual GridColumn CreateColumn() { return new GridColumn(); }
 
         /// <summary>The visible columns in their order.</summary>
-        public IList<GridColumn> VisibleColumns { get { return Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList(); } }
+        public GridColumnReadOnlyCollection VisibleColumns { get { return new GridColumnReadOnlyCollection(Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList()); } }
 
         internal void SetVisibleIndex(GridColumn column, int index)
         {

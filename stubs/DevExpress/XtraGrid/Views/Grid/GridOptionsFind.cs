@@ -9,7 +9,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public DevExpress.XtraEditors.FindMode FindMode { get; set; } = DevExpress.XtraEditors.FindMode.Default;
         public DevExpress.XtraEditors.FindPanelBehavior Behavior { get; set; }
         public DevExpress.Data.Filtering.FilterCondition Condition { get; set; }
-        public DevExpress.XtraEditors.FindPanelParserKind ParserKind { get; set; }
+        public DevExpress.Data.Filtering.FindPanelParserKind ParserKind { get; set; }
         public bool HighlightFindResults { get; set; } = true;
         public bool ShowSearchNavButtons { get; set; } = true;
         public bool ShowFindButton { get; set; } = true;

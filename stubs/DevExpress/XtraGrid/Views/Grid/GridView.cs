@@ -36,7 +36,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void ShowFindPanel() { IsFindPanelVisible = true; }
         public void HideFindPanel() { IsFindPanelVisible = false; }
         /// <summary>The find panel's text; kept, the rows are not filtered by it.</summary>
-        public string FindFilterText { get { return findFilterText; } }
+        public string FindFilterText { get { return findFilterText; } set { ApplyFindFilter(value); } }
         public void ApplyFindFilter(string text) { findFilterText = text ?? ""; LayoutChanged(); }
 
         public void ClearGrouping() { BeginUpdate(); foreach (var c in Columns) c.GroupIndex = -1; EndUpdate(); }

@@ -1,10 +1,10 @@
-// Stand-in for the DevExpress library: DevExpress.XtraEditors.FindPanelParserKind.
+// Stand-in for the DevExpress library: DevExpress.Data.Filtering.FindPanelParserKind.
 using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 
-namespace DevExpress.XtraEditors
+namespace DevExpress.Data.Filtering
 {
     public enum FindPanelParserKind
     {
