@@ -77,4 +77,24 @@ Public Class ObraBexTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UcGridHelp_SelectsTheRowsOfTheGivenIds_AndReadsThemBack()
+        Dim dt As New DataTable()
+        dt.Columns.Add("NUMMER", GetType(String))
+        dt.Columns.Add("KURZ", GetType(String))
+        dt.Columns.Add("LANG", GetType(String))
+        dt.Rows.Add("1", "EI", "Eiche")
+        dt.Rows.Add("2", "BU", "Buche")
+        dt.Rows.Add("3", "FI", "Fichte")
+        Using uc As New ucGridHelp()
+            uc.ValueMultiselect = True
+            uc.Run("3,1", dt, "")
+            uc.OnShowing()
+            Assert.True(uc.GetSelectedValue())
+            Assert.Equal("1,3", uc.ValueID)
+            Assert.Equal("EI,FI", uc.Value)
+            Assert.Equal("Eiche,Fichte", uc.ValueLong)
+        End Using
+    End Sub
+
 End Class

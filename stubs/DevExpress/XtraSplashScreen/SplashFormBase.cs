@@ -12,5 +12,8 @@ namespace DevExpress.XtraSplashScreen
             StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
             Size = new System.Drawing.Size(260, 90);
         }
+        /// <summary>A command that SplashScreenManager.SendCommand hands on; the base form handles none.</summary>
+        public virtual void ProcessCommand(System.Enum cmd, object arg) { }
+        protected virtual bool HasSystemShadow { get { return false; } }
     }
 }

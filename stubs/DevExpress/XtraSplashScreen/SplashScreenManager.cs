@@ -11,6 +11,7 @@ namespace DevExpress.XtraSplashScreen
     {
         /// <summary>The splash form shown now, if any.</summary>
         public static Form DefaultSplashForm { get; protected set; }
+        public static void CloseForm() { CloseForm(true); }
         public static void CloseForm(bool throwExceptionIfAlreadyClosed)
         {
             var f = DefaultSplashForm;
@@ -50,6 +51,9 @@ namespace DevExpress.XtraSplashScreen
             Default = new SplashScreenManager();
             if (parentForm != null && !parentForm.IsDisposed) f.Show(parentForm); else f.Show();
         }
+
+        /// <summary>Hands the command to the splash form shown now (its ProcessCommand).</summary>
+        public void SendCommand(Enum cmd, object arg) { if (DefaultSplashForm is SplashFormBase f) f.ProcessCommand(cmd, arg); }
 
         /// <summary>Hands the text to the wait form shown now.</summary>
         public void SetWaitFormCaption(string caption) { if (DefaultSplashForm is DevExpress.XtraWaitForm.WaitForm w) w.SetCaption(caption); }
