@@ -18,11 +18,11 @@ namespace DevExpress.XtraBars
         public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
         private BarItemVisibility _visibility = BarItemVisibility.Always;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public ImageOptions ImageOptions { get; } = new ImageOptions();
+        public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
+        public bool CausesValidation { get; set; }
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
         public DevExpress.XtraBars.Ribbon.RibbonItemStyles RibbonStyle { get; set; }
-        public bool CausesValidation { get; set; }
         public bool AllowTextClipping { get; set; } = true;
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public System.Guid CategoryGuid { get; set; }

@@ -7,6 +7,7 @@ namespace DevExpress.XtraBars.Ribbon
     /// <summary>The status bar under a ribbon form: a status strip that shows its item links.</summary>
     public class RibbonStatusBar : StatusStrip
     {
+        public RibbonStatusBar() { Dock = DockStyle.Bottom; }
         public RibbonControl Ribbon { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
