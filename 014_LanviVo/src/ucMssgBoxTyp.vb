@@ -18,4 +18,13 @@ Public Enum ucMssgBoxTyp
     ucOk_Error = Fehler
     UserInfo = Info
     ucOk_Information = Info
+    ''' <summary>
+    ''' Names 013_LanreTo passes: error, important (OK only), info and yes/no boxes.
+    ''' </summary>
+    App_Error = Fehler
+    FehlerOK = Fehler
+    Wichtig = Fehler
+    InformationOK = Info
+    YesNo = Sicher
+    WarnungF5F8 = Sicher
 End Enum

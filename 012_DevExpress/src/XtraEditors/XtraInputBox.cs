@@ -26,11 +26,14 @@ namespace DevExpress.XtraEditors {
 		private static XtraInputBoxForm GetInputBoxForm(XtraInputBoxArgs args) {
 			// The native form is chosen only when the helper reports the args can be shown that
 			// way; otherwise the skinned form is used.
+#if !DX_STANDIN
 			if(Internal.XtraMessageHelper.CanUseNativeForm(args)) {
 				return new NativeInputBoxForm();
 			}
+#endif
 			return new XtraInputBoxForm();
 		}
+#if !DX_STANDIN
 		[DXBrowsable(false), EditorBrowsable(EditorBrowsableState.Never)]
         public static String Show(String prompt, String title, String defaultResponse, MessageBoxButtons buttons) {
 			return Show(null, prompt, title, defaultResponse, buttons);
@@ -40,6 +43,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(null, owner, prompt, title, defaultResponse, Internal.XtraMessageHelper.MessageBoxButtonsToDialogResults(buttons), 0, DefaultBoolean.Default, MessageBeepSound.None);
 			return GetStringResult(args, Show(args));
 		}
+#endif
 		public static String Show(String prompt, String title, String defaultResponse) {
 			return Show(null, prompt, title, defaultResponse);
 		}
@@ -47,6 +51,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(owner, prompt, title, defaultResponse);
 			return GetStringResult(args, Show(args));
 		}
+#if !DX_STANDIN
 		public static String Show(String prompt, String title, String defaultResponse, Buttons buttons) {
 			return Show(null, prompt, title, defaultResponse, buttons);
 		}
@@ -54,6 +59,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(null, owner, prompt, title, defaultResponse, Internal.XtraMessageHelper.MessageBoxButtonsToDialogResults(buttons), 0, DefaultBoolean.Default, MessageBeepSound.None);
 			return GetStringResult(args, Show(args));
 		}
+#endif
 		public static object Show(XtraInputBoxArgs args) {
 			var form = GetInputBoxForm(args);
 			var result = form.ShowInputBoxDialog(args);
@@ -61,6 +67,7 @@ namespace DevExpress.XtraEditors {
 			// result yields null even if the user typed text.
 			return (result == DialogResult.OK || result == DialogResult.Yes) ? form.InputResult : null;
 		}
+#if !DX_STANDIN
 		[DXBrowsable(false), EditorBrowsable(EditorBrowsableState.Never)]
         public static T? Show<T>(String prompt, String title, T defaultResponse, MessageBoxButtons buttons) where T : struct {
 			return Show<T>(null, prompt, title, defaultResponse, buttons);
@@ -70,6 +77,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(null, owner, prompt, title, defaultResponse, Internal.XtraMessageHelper.MessageBoxButtonsToDialogResults(buttons), 0, DefaultBoolean.Default, MessageBeepSound.None);
 			return Show<T>(args);
 		}
+#endif
 		public static T? Show<T>(String prompt, String title, T defaultResponse) where T : struct {
 			return Show<T>(null, prompt, title, defaultResponse);
 		}
@@ -77,6 +85,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(owner, prompt, title, defaultResponse);
 			return Show<T>(args);
 		}
+#if !DX_STANDIN
 		public static T? Show<T>(String prompt, String title, T defaultResponse, Buttons buttons) where T : struct {
 			return Show<T>(null, prompt, title, defaultResponse, buttons);
 		}
@@ -84,6 +93,7 @@ namespace DevExpress.XtraEditors {
 			XtraInputBoxArgs args = new XtraInputBoxArgs(null, owner, prompt, title, defaultResponse, Internal.XtraMessageHelper.MessageBoxButtonsToDialogResults(buttons), 0, DefaultBoolean.Default, MessageBeepSound.None);
 			return Show<T>(args);
 		}
+#endif
 		public static T? Show<T>(XtraInputBoxArgs args) where T : struct {
 			var form = GetInputBoxForm(args);
 			var result = form.ShowInputBoxDialog(args);
@@ -115,6 +125,7 @@ namespace DevExpress.XtraEditors {
 		public static bool AllowCustomLookAndFeel { get; set; }
 		public static HorizontalAlignment ButtonsAlignment { get; set; }
     }
+#if !DX_STANDIN
 	/// <summary>
 	/// Looks up the form's buttons by the DialogResult they return; the indexer yields null when no
 	/// button carries that result.
@@ -145,7 +156,12 @@ namespace DevExpress.XtraEditors {
 		public XtraBaseForm Form { get { return form as XtraBaseForm; } }
 		public MessageButtonCollection Buttons { get { return buttons; } }
 	}
+#endif
+#if !DX_STANDIN
 	public class XtraBaseArgs : Utils.Text.IStringImageProvider, Utils.Text.IStringSvgImageProvider {
+#else
+	public class XtraBaseArgs {
+#endif
 		/// <summary>
 		/// Layout constants in pixels; touch UI doubles the base indent from 6 to 12.
 		/// </summary>
@@ -170,7 +186,9 @@ namespace DevExpress.XtraEditors {
 			// them until a caller assigns a different value.
 			ContentPadding = DefaultPadding;
 			ButtonPadding = DefaultPadding;
+#if !DX_STANDIN
 			HtmlTemplate = new DevExpress.Utils.Html.HtmlTemplate();
+#endif
 		}
 		protected virtual AutoCloseOptions CreateAutoCloseOptions() {
 			return new AutoCloseOptions();
@@ -197,12 +215,15 @@ namespace DevExpress.XtraEditors {
 		public DialogResult[] Buttons { get; set; }
 		public MessageBeepSound MessageBeepSound { get; set; }
 		public HorzAlignment ButtonAlignment { get; set; }
+#if !DX_STANDIN
 		public event EventHandler<XtraMessageShowingArgs> Showing;
 		protected internal virtual void RaiseShowing(XtraForm form) {
 			if(Showing == null) return;
 			Showing(this, new XtraMessageShowingArgs(form));
 		}
+#endif
 		public object HtmlImages { get; set; }
+#if !DX_STANDIN
 		bool IsTouchUI {
 			get {
 				if(LookAndFeel == null)
@@ -210,6 +231,9 @@ namespace DevExpress.XtraEditors {
 				return LookAndFeel.GetTouchUI();
 			}
 		}
+#else
+		bool IsTouchUI { get { return false; } }
+#endif
 		/// <summary>
 		/// Computed on every read from the current touch mode, so changing LookAndFeel or the
 		/// global touch setting after construction changes the value compared against.
@@ -217,6 +241,7 @@ namespace DevExpress.XtraEditors {
 		protected internal Padding DefaultPadding { get { return new Padding(IsTouchUI ? TouchIndent : BaseIndent); } }
 		public Padding ContentPadding { get; set; }
 		public Padding ButtonPadding { get; set; }
+#if !DX_STANDIN
 		protected Skins.Skin Skin {
 			get {
 				return Skins.SkinManager.Default.GetSkin(Skins.SkinProductId.Common, LookAndFeel);
@@ -281,6 +306,10 @@ namespace DevExpress.XtraEditors {
 			}
 		}
 		#endregion
+#else
+		internal Padding GetContentPadding() { return ContentPadding; }
+		internal Padding GetButtonPadding() { return ButtonPadding; }
+#endif
 		protected virtual HorizontalAlignment DefaultButtonsAlignment { get { return XtraInputBox.ButtonsAlignment; } }
 		/// <summary>
 		/// Any ButtonAlignment other than Near, Far or Center, such as Default, defers to
@@ -297,6 +326,7 @@ namespace DevExpress.XtraEditors {
 			}
 			return DefaultButtonsAlignment; 
 		}
+#if !DX_STANDIN
 		object GetHtmlImages() {
 			// Images set on the args take priority over those of an owning XtraForm.
 			if(HtmlImages != null) return HtmlImages;
@@ -339,6 +369,7 @@ namespace DevExpress.XtraEditors {
 		internal void RaiseHtmlElementMouseOut(HtmlMessageFormBase sender, DevExpress.Utils.Html.DxHtmlElementMouseEventArgs args) {
 			if(HtmlElementMouseOut != null) HtmlElementMouseOut(sender, args);
 		}
+#endif
 	}
 	public class AutoCloseOptions {		
 		public AutoCloseOptions() {
@@ -352,6 +383,7 @@ namespace DevExpress.XtraEditors {
 		protected internal bool CanShowTimerOnDefaultButton() {
 			return Delay > 0 && ShowTimerOnDefaultButton;
 		}
+#if !DX_STANDIN
 		/// <summary>
 		/// Hash covers both options, so changing either yields a different value for callers that
 		/// compare option sets.
@@ -361,5 +393,6 @@ namespace DevExpress.XtraEditors {
 				Delay,
 				ShowTimerOnDefaultButton);
 		}
+#endif
 	}
 }

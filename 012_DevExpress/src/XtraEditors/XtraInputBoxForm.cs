@@ -1,13 +1,19 @@
 namespace DevExpress.XtraEditors {
+#if !DX_STANDIN
 	using DevExpress.Accessibility;
+#endif
 	using DevExpress.Skins;
 	using DevExpress.Utils;
+#if !DX_STANDIN
 	using DevExpress.Utils.Drawing;
+#endif
 	using System;
 	using System.Windows.Forms;
 	using System.ComponentModel;
 	using System.Drawing;
+#if !DX_STANDIN
 	using DevExpress.Skins.XtraForm;
+#endif
 	using DevExpress.Utils.Menu;
 	using System.Drawing.Drawing2D;
 
@@ -59,8 +65,10 @@ namespace DevExpress.XtraEditors {
             int currentTop = VertIndent;
 			if(!string.IsNullOrEmpty(Message.Prompt)) {
 				this.promptControl = CreatePromptControl();
+#if !DX_STANDIN
 				this.promptControl.AllowHtmlString = Message.AllowHtmlText.ToBoolean(false);
 				this.promptControl.HtmlImages = Message.HtmlImages ?? HtmlImages;
+#endif
 				this.promptControl.Text = Message.Prompt;
 				// The label is inset HorzIndent on both sides: 390 - 2 * 50 = 290 wide at 100%.
 				this.promptControl.Bounds = new Rectangle(HorzIndent, currentTop,
@@ -111,7 +119,9 @@ namespace DevExpress.XtraEditors {
 		protected virtual LabelControl CreatePromptControl() {
 			LabelControl label = new LabelControl();
 			label.Appearance.TextOptions.WordWrap = WordWrap.NoWrap;
+#if !DX_STANDIN
 			label.Appearance.TextOptions.Trimming = Trimming.EllipsisCharacter;
+#endif
 			label.AutoSizeMode = LabelAutoSizeMode.Vertical;
 			return label;
 		}

@@ -8,5 +8,11 @@ namespace DevExpress.XtraEditors
 {
     public class BaseEdit : TextBox
     {
+        /// <summary>The value (here the text); editors with a typed value override it.</summary>
+        public virtual object EditValue { get { return Text; } set { Text = value == null ? "" : Convert.ToString(value); } }
+        public virtual bool IsNullValue(object value) { return value == null || value is DBNull; }
+        /// <summary>The editor's settings; each editor gives its own kind.</summary>
+        public DevExpress.XtraEditors.Repository.RepositoryItem Properties { get { return PropertiesCore; } }
+        protected virtual DevExpress.XtraEditors.Repository.RepositoryItem PropertiesCore { get { return null; } }
     }
 }

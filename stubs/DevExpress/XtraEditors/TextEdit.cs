@@ -19,7 +19,8 @@ namespace DevExpress.XtraEditors
         protected internal void CheckPaintEngineChanged(DevExpress.Utils.DefaultBoolean useDirectX) { }
         protected virtual RepositoryItemTextEdit CreateProperties() { return new RepositoryItemTextEdit(); }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public RepositoryItemTextEdit Properties { get { return properties; } }
+        public new RepositoryItemTextEdit Properties { get { return properties; } }
+        protected override RepositoryItem PropertiesCore { get { return properties; } }
         public IDXMenuManager MenuManager { get; set; }
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
@@ -31,7 +32,7 @@ namespace DevExpress.XtraEditors
         public bool IsModified { get; set; }
         /// <summary>The value; setting it shows its display text and raises EditValueChanging/EditValueChanged.</summary>
         [DefaultValue(null), Bindable(true)]
-        public virtual object EditValue
+        public override object EditValue
         {
             get { return editValue; }
             set { SetEditValue(value, true); }

@@ -6,5 +6,6 @@ namespace DevExpress.Utils.DPI
         public ScaleHelper(float scaleX) { ScaleX = scaleX; }
         public float ScaleX { get; }
         public int ScaleHorizontal(int value) { return (int)System.Math.Round(value * ScaleX); }
+        public int ScaleVertical(int value) { return ScaleHorizontal(value); }
     }
 }

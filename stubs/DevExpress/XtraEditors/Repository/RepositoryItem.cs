@@ -24,6 +24,8 @@ namespace DevExpress.XtraEditors.Repository
         public ExportMode ExportMode { get; set; }
         public bool AllowHtmlDraw { get; set; }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
+        /// <summary>An editor for these settings' kind of value (a text editor here).</summary>
+        public virtual BaseEdit CreateEditor() { return new TextEdit(); }
         public void BeginInit() { }
         public void EndInit() { }
     }

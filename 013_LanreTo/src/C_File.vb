@@ -1,0 +1,45 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports System.IO
+Imports LanviVo
+
+''' <summary>
+''' Written for the build: no part holds C_File (its callers name it LanreTo.C_File). CheckFileSize as its callers
+''' use it, the shared form of 017's F_A_GTO.CheckFileSize: True if the file may be stored (at most MAX_FILE_SIZE MB,
+''' 20 when that is 0, rounded to one decimal); an image over the limit is scaled down to 2560x1920 into the temp
+''' folder and strFilePath then names that copy.
+''' </summary>
+Public Class C_File
+
+    Public Shared Function CheckFileSize(ByRef strFilePath As String) As Boolean
+        Dim intMaxSize As Integer = C_Optionen.GetNumber("MAX_FILE_SIZE")
+        If intMaxSize = 0 Then intMaxSize = 20
+        Dim fi As New FileInfo(strFilePath)
+        If Math.Round(fi.Length / 1024 / 1024, 1, MidpointRounding.AwayFromZero) <= intMaxSize Then Return True
+
+        Select Case fi.Extension.ToLower
+            Case ".png", ".jpg", ".bmp", ".tif", ".jpeg", ".gif"
+                Try
+                    Dim strFileNewPath As String = Path.Combine(If(WindowsTempPath = "", Path.GetTempPath(), WindowsTempPath), fi.Name)
+                    Using fs As New FileStream(strFilePath, FileMode.Open, FileAccess.Read), img As Image = Image.FromStream(fs)
+                        Dim format As ImageFormat = If(img.RawFormat.Equals(ImageFormat.Jpeg) OrElse img.RawFormat.Equals(ImageFormat.Bmp) OrElse img.RawFormat.Equals(ImageFormat.Png) OrElse img.RawFormat.Equals(ImageFormat.Gif) OrElse img.RawFormat.Equals(ImageFormat.Tiff), img.RawFormat, ImageFormat.Jpeg)
+                        JalviVia.C_Images.ResizeImage(img, New Size(2560, 1920), True).Save(strFileNewPath, format)
+                    End Using
+                    If Math.Round(New FileInfo(strFileNewPath).Length / 1024 / 1024, 1, MidpointRounding.AwayFromZero) > intMaxSize Then
+                        C_MssgBox.Meldung("FE-GL-89{" & intMaxSize & "}", ucMssgBoxTyp.Fehler, "", "")
+                        Return False
+                    End If
+                    strFilePath = strFileNewPath
+                    C_MssgBox.Meldung("IN-GL-45", ucMssgBoxTyp.Info, "", "")
+                    Return True
+                Catch ex As Exception
+                    C_MssgBox.ucMssgBox(strFilePath & vbNewLine & ex.Message, ucMssgBoxTyp.Fehler, "", "")
+                    Return False
+                End Try
+            Case Else
+                C_MssgBox.Meldung("FE-GL-89{" & intMaxSize & "}", ucMssgBoxTyp.Fehler, "", "")
+                Return False
+        End Select
+    End Function
+
+End Class
