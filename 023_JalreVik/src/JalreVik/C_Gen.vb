@@ -7,7 +7,7 @@ Imports MidetorLocCore
 Imports JaldeRio.GenModuleRegistry
 
 
-Namespace JalreVik
+Namespace WfpNGgen
     ''' <summary>
     ''' Routes each list-view, caption, format and SQL request to the new or the legacy generator.
     ''' The choice is made per call by useNewGenDemo.

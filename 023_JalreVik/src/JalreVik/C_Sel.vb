@@ -1,4 +1,4 @@
-Namespace JalreVik
+Namespace WfpNGgen
 ''' <summary>
 ''' Converts stored selection strings into SQL FROM/WHERE parts and into a German description. Rows
 ''' are separated by ";", and each row is "OR", a bracket token, or "field|operator|value".

@@ -1,5 +1,5 @@
 Imports JaldeRio.C_SqlDataSource
-Namespace JalreVik
+Namespace WfpNGgen
 Public Class C_Selection
     ' <summary>Get Main FROM and Main WHERE
     ' <para>NodeTag</para>
