@@ -68,7 +68,7 @@ Public NotInheritable Class C_AppSettings
             ' far stay and the rest are missing, so readers get empty defaults.
             If CBool(dtbl.Rows(0)("USE_SYSTEM_SETTINGS")) Then
                 Try
-                    Dim principal = UserPrincipal.Current
+                    Dim principal As Object = CurrentPrincipal()
 
                     appSettings.Add(propertyName & "_DOMAIN", principal.Context.ConnectedServer)
                     appSettings.Add(propertyName & "_MAIL_FROM", principal.EmailAddress)
@@ -95,6 +95,14 @@ Public NotInheritable Class C_AppSettings
         dtbl = Nothing
 
     End Sub
+
+    ''' <summary>
+    ''' The current Windows account, in a method of its own: Mono has no System.DirectoryServices.AccountManagement,
+    ''' and a method naming its types fails to compile there before its Try is entered.
+    ''' </summary>
+    Private Shared Function CurrentPrincipal() As Object
+        Return UserPrincipal.Current
+    End Function
 
     Private Shared Function LoadEmailSettings(ByVal propertyName As String) As C_MailConfigaration
 

@@ -115,4 +115,26 @@ Public Class JaldeRioListTests
         Assert.Matches("^RECH_KOPF +INNER JOIN RECH_KOPF_FREE .* LEFT JOIN T_RELTABLE T_RELTABLE1 ON T_RELTABLE1.ID = RECH_KOPF_FREE.ID_T_RELTABLE1", from)
     End Sub
 
+    <Fact>
+    Public Sub StoredSelectionNarrowsTheAddressList()
+        ' 023's entry points (C_Selection, C_Sel over C_Gen) on the same database, through DorlaVex's connection. C_Gen takes
+        ' 027's generators when DEMO_GENERATOR_USE is 1 (read once); the old C_GenOld needs the group captions in STRINGS.
+        Exec("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr)
+        Try
+            Dim names = Function(sel As String)
+                            Dim from As String = "", where As String = ""
+                            WfpNGgen.C_Selection.MainFromWhere("ADR", from, where, 1)
+                            WfpNGgen.C_Sel.KonvToSQL(sel, "ADR", from, where)
+                            Return DorlaVex.C_Data.Table("SELECT ADR.NAME FROM " & from & " WHERE " & where & " ORDER BY ADR.NAME").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+                        End Function
+            Assert.Equal({"Huber", "Müller"}, names("(;12|1|Bonn;OR;9|7|Hub%;)"))
+            Assert.Equal({"Müller"}, names("12|1|Bonn"))
+            Assert.Empty(names("12|9"))
+        Finally
+            DorlaVex.C_Data.CloseConnection()
+        End Try
+    End Sub
+
 End Class

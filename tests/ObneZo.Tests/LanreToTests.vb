@@ -99,4 +99,27 @@ Public Class LanreToTests
             Assert.Equal("Aktualisieren", button.Caption)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AppSettings_ReadsOptionsMailAccountAndUserFromTheDatabase()
+        C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'GMAP_OVERVIEW_MAP_MAXZOOM', 20), (N'GMAP_SINGLE_MAP_ZOOM', 12)")
+        C_Data.ExecuteSQL("INSERT INTO EINST_EMAIL (PROPERTY_NAME, ID_USERS, HOST, PORT, USE_SSL) VALUES (N'VERSANDMODUL', NULL, N'smtp.example.org', N'587', 1)")
+        Dim oldUser As Integer = LanviVo.C_SharedData.ID_User
+        LanviVo.C_SharedData.ID_User = 1
+        C_AppSettings.LoadSettings(False)
+        LanviVo.C_SharedData.ID_User = oldUser
+
+        ' A zoom above 17 becomes 17; unset SRID and provider take their defaults.
+        Assert.Equal(17, C_AppSettings.GetAppSettings(Of Integer)("GMAP_OVERVIEW_MAP_MAXZOOM"))
+        Assert.Equal(12, C_AppSettings.GetAppSettings(Of Integer)("GMAP_SINGLE_MAP_ZOOM"))
+        Assert.Equal(4326, C_AppSettings.GetAppSettings(Of Integer)("STANDART_SRID"))
+        Assert.Equal("OpenStreetMapProvider", C_AppSettings.GetAppSettings(Of String)("GMAP_SINGLE_MAP_PROVIDER"))
+        Dim mail = C_AppSettings.SmtpConfigVersandModuleStandard
+        Assert.Equal("smtp.example.org", mail.SmtpHost)
+        Assert.Equal("587", mail.SmtpPort)
+        Assert.True(mail.SmtpSSL)
+        ' The user's columns are cached, but not the excluded ones.
+        Assert.Equal("Administrator", C_AppSettings.GetAppSettings(Of String)("NAME"))
+        Assert.Equal("", C_AppSettings.GetAppSettings(Of String)("KURZ"))
+    End Sub
 End Class
