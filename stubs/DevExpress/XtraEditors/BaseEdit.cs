@@ -8,7 +8,12 @@ namespace DevExpress.XtraEditors
 {
     public class BaseEdit : TextBox
     {
-        public virtual object EditValue { get; set; }
+        /// <summary>The value (here the text); editors with a typed value override it.</summary>
+        public virtual object EditValue { get { return Text; } set { Text = value == null ? "" : Convert.ToString(value); } }
+        public virtual bool IsNullValue(object value) { return value == null || value is DBNull; }
+        /// <summary>The editor's settings; each editor gives its own kind.</summary>
+        public DevExpress.XtraEditors.Repository.RepositoryItem Properties { get { return PropertiesCore; } }
+        protected virtual DevExpress.XtraEditors.Repository.RepositoryItem PropertiesCore { get { return null; } }
         /// <summary>The layout control or style controller whose look the editor takes (not drawn).</summary>
         public object StyleController { get; set; }
     }
