@@ -18,4 +18,9 @@ Public Enum ucMssgBoxTyp
     ucOk_Error = Fehler
     UserInfo = Info
     ucOk_Information = Info
+    ''' <summary>
+    ''' Names the callers of 016_CylaRa pass: an info box and a warning about a failure (an error box).
+    ''' </summary>
+    Information = Info
+    Achtung = Fehler
 End Enum

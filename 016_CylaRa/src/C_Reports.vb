@@ -43,7 +43,7 @@ Public Class C_Reports
         processStartInfo.UseShellExecute = False
         processStartInfo.CreateNoWindow = True
 
-        Using process = Process.Start(processStartInfo)
+        Using process As Process = Process.Start(processStartInfo)
             Using reader = process.StandardOutput
                 ' Asynchron lesen, sonst blockt der Reader, siehe https://www.howtodoinjava.com/csharp/process/
 
@@ -77,7 +77,7 @@ Public Class C_Reports
         processStartInfo.UseShellExecute = False
         processStartInfo.CreateNoWindow = True
 
-        Using process = Process.Start(processStartInfo)
+        Using process As Process = Process.Start(processStartInfo)
             Using reader = process.StandardOutput
                 ' Asynchron lesen, sonst blockt der Reader, siehe https://www.howtodoinjava.com/csharp/process/
 

@@ -66,7 +66,7 @@ Partial Public Class R_LohnMitarbeiterAll
     ''' vom Server zu holen.</param>
     ''' <remarks>Die Template wird über eine Datei oder bei Deployment über das Tabel TCust_wfp_Vorlagen vom Server bereitgestellt.
     ''' Wird dieses ReportTemplate verwendet, müssen die Connection Strings der Devexpress Designer in den Propertys manuell eingefügt werden.</remarks>
-    Friend Sub New(ByVal PathReportTemplate As String, ByVal dFrom As Date, ByVal dTo As Date)
+    Public Sub New(ByVal PathReportTemplate As String, ByVal dFrom As Date, ByVal dTo As Date)
         ' Runs InitializeComponent and SetConnStr first, so the adapter and labels exist and are
         ' connected before the optional layout load and the fill.
         Me.New()

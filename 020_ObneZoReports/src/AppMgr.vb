@@ -1,9 +1,9 @@
 Imports DevExpress.LookAndFeel
-Imports MelriTo
-Imports PelviRio
-Imports WfpLoc
-Imports WfpDAL
-Imports TorreVan
+Imports LanviVo
+Imports CalbeTra
+Imports WfpLocCore
+Imports DorlaVex
+Imports CyvaTra
 
 Public Class AppMgr
     ''' <summary>

@@ -1,8 +1,8 @@
 Imports System.IO
 Imports DevExpress.XtraReports.UI
-Imports WfpCommGl.c_format
-Imports WfpComm.C_MssgBox
-Imports WfpComm.C_SharedData
+Imports CalbeTra.c_format
+Imports LanviVo.C_MssgBox
+Imports LanviVo.C_SharedData
 Imports CylaRa
 Imports WfpNGrep.C_R_Angebot
 Imports WfpNGrep.C_R_Auftrag

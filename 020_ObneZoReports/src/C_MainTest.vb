@@ -5,11 +5,11 @@ Imports DevExpress.XtraReports.Extensions
 Imports DevExpress.XtraReports.UI
 Imports DevExpress.XtraReports.UserDesigner
 Imports System.IO
-Imports System.Data.SqlClient
+Imports Microsoft.Data.SqlClient
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.ComponentModel
-Imports WfpComm.C_SharedData
+Imports LanviVo.C_SharedData
 Imports CylaRa
 Imports WfpNGrep.AddressDataSet
 Imports CylaRa.dsAdr02TableAdapters
@@ -141,7 +141,7 @@ Public Class DesignExtension
         If oDS IsNot Nothing Then
             Return oDS.GetXmlSchema()
         End If
-        Dim oDA = TryCast(data, SqlClient.SqlDataAdapter)
+        Dim oDA = TryCast(data, Microsoft.Data.SqlClient.SqlDataAdapter)
         If oDA IsNot Nothing Then
             Return oDA.SelectCommand.Connection.ConnectionString & vbCrLf & oDA.SelectCommand.CommandText
         ElseIf TypeOf data Is dsAdr02TableAdapters.wfp_REP_ADR_ANSPRECH_SELTableAdapter Then
@@ -172,7 +172,7 @@ Public Class DesignExtension
             ' Splitting on both CR and LF with empties removed turns "conn<CR><LF>SELECT ..." into
             ' two parts. Command text that contains a line break would be cut at its first line.
             Dim oVals = value.Split(vbCrLf.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
-            drAdapter.SQLAdapter.SelectCommand = New SqlClient.SqlCommand(oVals(1), New SqlConnection(oVals(0)))
+            drAdapter.SQLAdapter.SelectCommand = New Microsoft.Data.SqlClient.SqlCommand(oVals(1), New SqlConnection(oVals(0)))
             Return drAdapter
         End If
 
@@ -180,7 +180,7 @@ Public Class DesignExtension
         If typeName = GetType(SqlDataAdapter).FullName Then
             Dim da As New SqlDataAdapter
             Dim oVals As String() = value.Split(vbCrLf.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
-            da.SelectCommand = New SqlCommand(oVals(1), New SqlClient.SqlConnection(oVals(0)))
+            da.SelectCommand = New SqlCommand(oVals(1), New Microsoft.Data.SqlClient.SqlConnection(oVals(0)))
 
             Return da
         End If

@@ -1,5 +1,5 @@
-Imports WfpComm.C_SharedData
-Imports PelviRio
+Imports LanviVo.C_SharedData
+Imports CalbeTra
 Imports System.ComponentModel.Design
 Imports DevExpress.DataAccess.Wizard.Services
 Imports DevExpress.DataAccess.Sql
@@ -125,7 +125,7 @@ Public Class F_ReportAuswahl
                                        End Sub
 
         Dim DesignController = formDesigner.DesignMdiController
-        AddHandler DesignController.DesignPanelLoaded, Sub(s, eArg As DevExpress.XtraReports.UserDesigner.DesignerLoadedEventArgs)
+        AddHandler DesignController.DesignPanelLoaded, Sub(s As Object, eArg As DevExpress.XtraReports.UserDesigner.DesignerLoadedEventArgs)
                                                            ' This lines of code overrides the DataSource Wizard's standard connection name.  
                                                            DesignController.SqlWizardSettings.EnableCustomSql = True
                                                            ' This runs on every design panel load. It points

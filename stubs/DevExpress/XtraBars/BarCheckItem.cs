@@ -4,5 +4,6 @@ namespace DevExpress.XtraBars
     public class BarCheckItem : BarItem
     {
         public bool Checked { get; set; }
+        public CheckBoxVisibility CheckBoxVisibility { get; set; }
     }
 }

@@ -5,5 +5,7 @@ namespace DevExpress.XtraEditors
     public class ListBoxControl : System.Windows.Forms.ListBox
     {
         public bool ItemAutoHeight { get; set; }
+        /// <summary>The value (ValueMember) of the item at the index.</summary>
+        public object GetItemValue(int index) { return index < 0 || index >= Items.Count ? null : FilterItemOnProperty(Items[index], ValueMember); }
     }
 }

@@ -20,6 +20,8 @@ namespace DevExpress.XtraPrinting
         public event PrintDocumentEventHandler StartPrint;
         public void SetCommandVisibility(PrintingSystemCommand command, CommandVisibility visibility) { commands[command] = visibility; }
         public CommandVisibility GetCommandVisibility(PrintingSystemCommand command) { CommandVisibility v; return commands.TryGetValue(command, out v) ? v : CommandVisibility.All; }
+        /// <summary>Reads a document saved by XtraReport.SaveDocument (its printed lines).</summary>
+        public void LoadDocument(string filePath) { Lines.Clear(); Lines.AddRange(File.ReadAllLines(filePath)); }
         public void ExportToPdf(string filePath) { File.WriteAllLines(filePath, Lines); }
         public void ExportToPdf(string filePath, PdfExportOptions options) { ExportToPdf(filePath); }
         public void ExportToPdf(Stream stream) { var w = new StreamWriter(stream); foreach (var l in Lines) w.WriteLine(l); w.Flush(); }

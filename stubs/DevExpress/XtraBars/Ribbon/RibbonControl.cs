@@ -24,6 +24,8 @@ namespace DevExpress.XtraBars.Ribbon
         /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>
         public RibbonBarManager Manager { get; }
         public int MaxItemId { get; set; }
+        public DefaultBoolean ShowApplicationButton { get; set; }
+        public RibbonStatusBar StatusBar { get; set; }
         public RibbonControlStyle RibbonStyle { get; set; }
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }

@@ -10,6 +10,7 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
         public bool AllowMinimize { get; set; } = true;
+        public bool AllowTextClipping { get; set; } = true;
         public string Name { get; set; } = "";
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";

@@ -9,5 +9,6 @@ namespace DevExpress.XtraReports.Configuration
     {
         public static Settings Default { get; } = new Settings();
         public bool AllowCodeDomLayoutDeserialization { get; set; }
+        public StorageOptions StorageOptions { get; } = new StorageOptions();
     }
 }

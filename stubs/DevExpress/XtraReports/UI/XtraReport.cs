@@ -47,8 +47,16 @@ namespace DevExpress.XtraReports.UI
         public void CreateDocument() { DocumentLines = new ReportDocument(this).Create(); }
         public void CreateDocument(bool buildPagesInBackground) { CreateDocument(); }
 
+        /// <summary>The printing system of the report; LoadDocument puts a saved document's lines in it.</summary>
+        public DevExpress.XtraPrinting.PrintingSystem PrintingSystem { get; } = new DevExpress.XtraPrinting.PrintingSystem();
+        /// <summary>The file the layout was loaded from (LoadLayout).</summary>
+        public string SourceUrl { get; set; }
+        /// <summary>Saves the created document (its printed lines); PrintingSystem.LoadDocument reads it back.</summary>
+        public void SaveDocument(string path) { Export(path); }
+
         private void Export(string path)
         {
+            if (DocumentLines.Count == 0 && PrintingSystem.Lines.Count > 0) DocumentLines = new List<string>(PrintingSystem.Lines);
             if (DocumentLines.Count == 0) CreateDocument();
             System.IO.File.WriteAllLines(path, DocumentLines);
         }
@@ -73,7 +81,13 @@ namespace DevExpress.XtraReports.UI
         /// <summary>Reads XML written by SaveLayoutToXml: the controls found by name take the stored texts and expressions.</summary>
         public void LoadLayoutFromXml(string path) { ReportLayout.Load(this, System.Xml.Linq.XDocument.Load(path)); }
         public void LoadLayoutFromXml(System.IO.Stream stream) { ReportLayout.Load(this, System.Xml.Linq.XDocument.Load(stream)); }
-        public void LoadLayout(string path) { LoadLayoutFromXml(path); }
+        /// <summary>Loads an XML layout. A layout in code form (older .repx, C# source) is not compiled by the stand-in:
+        /// the report keeps its own bands; SourceUrl names the file either way.</summary>
+        public void LoadLayout(string path)
+        {
+            SourceUrl = path;
+            if (System.IO.File.ReadAllText(path).TrimStart().StartsWith("<")) LoadLayoutFromXml(path);
+        }
         public void LoadLayout(System.IO.Stream stream) { LoadLayoutFromXml(stream); }
         public void SaveLayout(string path) { SaveLayoutToXml(path); }
 
