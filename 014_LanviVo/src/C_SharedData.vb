@@ -18,7 +18,17 @@ Public Module C_SharedData
     Public ID_Process As Integer = Process.GetCurrentProcess().Id
 
     ' Paths
-    Public IniFilePath As String = ""
+    ' The ini file of the program; the connection strings are kept in it too (DorlaVex C_ConnStr).
+    Private _iniFilePath As String = ""
+    Public Property IniFilePath As String
+        Get
+            Return _iniFilePath
+        End Get
+        Set(value As String)
+            _iniFilePath = value
+            DorlaVex.C_ConnStr.IniFilePath = value
+        End Set
+    End Property
     Public WindowsTempPath As String = ""
     Public PathPrintTemp As String = ""
     Public PathPrintTempLates As String = ""
