@@ -1,16 +1,48 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.XtraMessageBox (a plain message box).
+using System;
+using System.IO;
 using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors
 {
+    /// <summary>A plain message box. For runs without a user (tests, scripted runs): when the environment variable
+    /// OBNEZO_MESSAGEBOX_LOG names a file, no box is shown; the caption and text are appended to that file and the
+    /// default button is the answer.</summary>
     public static class XtraMessageBox
     {
         public static bool AllowHtmlText { get; set; }
-        public static DialogResult Show(string text) => MessageBox.Show(text);
-        public static DialogResult Show(string text, string caption) => MessageBox.Show(text, caption);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => MessageBox.Show(text, caption, buttons);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => MessageBox.Show(text, caption, buttons, icon);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) => MessageBox.Show(text, caption, buttons, icon, defaultButton);
-        public static DialogResult Show(IWin32Window owner, string text, string caption) => MessageBox.Show(owner, text, caption);
+        public static DialogResult Show(string text) => Show(text, "");
+        public static DialogResult Show(string text, string caption) => Show(text, caption, MessageBoxButtons.OK);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => Show(text, caption, buttons, MessageBoxIcon.None);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => Show(text, caption, buttons, icon, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
+        {
+            DialogResult? logged = Logged(text, caption, buttons, defaultButton);
+            return logged ?? MessageBox.Show(text, caption, buttons, icon, defaultButton);
+        }
+        public static DialogResult Show(IWin32Window owner, string text, string caption)
+        {
+            DialogResult? logged = Logged(text, caption, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1);
+            return logged ?? MessageBox.Show(owner, text, caption);
+        }
+
+        static DialogResult? Logged(string text, string caption, MessageBoxButtons buttons, MessageBoxDefaultButton defaultButton)
+        {
+            string log = Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG");
+            if (string.IsNullOrEmpty(log)) return null;
+            File.AppendAllText(log, caption + Environment.NewLine + text + Environment.NewLine);
+            DialogResult[] answers;
+            switch (buttons)
+            {
+                case MessageBoxButtons.OKCancel: answers = new[] { DialogResult.OK, DialogResult.Cancel }; break;
+                case MessageBoxButtons.YesNo: answers = new[] { DialogResult.Yes, DialogResult.No }; break;
+                case MessageBoxButtons.YesNoCancel: answers = new[] { DialogResult.Yes, DialogResult.No, DialogResult.Cancel }; break;
+                case MessageBoxButtons.RetryCancel: answers = new[] { DialogResult.Retry, DialogResult.Cancel }; break;
+                case MessageBoxButtons.AbortRetryIgnore: answers = new[] { DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore }; break;
+                default: answers = new[] { DialogResult.OK }; break;
+            }
+            int i = defaultButton == MessageBoxDefaultButton.Button3 ? 2 : defaultButton == MessageBoxDefaultButton.Button2 ? 1 : 0;
+            return answers[Math.Min(i, answers.Length - 1)];
+        }
     }
 }

@@ -1,0 +1,124 @@
+Imports System.IO
+Imports Microsoft.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' 020_ObneZoReports (ObneZo_Reports.exe) run as the main program starts it (016 C_Reports.ReportExe_GenReport):
+''' connection string, user, ACL, report type, module, template, ids; on a fresh stand-in database with rows the
+''' test inserts. Message boxes are written to a log file (OBNEZO_MESSAGEBOX_LOG) instead of waiting for a user.
+''' </summary>
+Public Class ObneZoReportsTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezorep-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ReportsTest;Integrated Security=True"
+    Private ReadOnly _log As String
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+        _log = Path.Combine(_dir, "messages.txt")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Directory.Delete(_dir, True)
+    End Sub
+
+    Private Shared Function RepoDbFolder() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Return Path.Combine(d.FullName, "db")
+    End Function
+
+    Private Sub Exec(sql As String)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", RepoDbFolder())
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Using cmd As New SqlCommand(sql, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+    End Sub
+
+    ''' <summary>Runs the program with these arguments; gives its exit code and what it printed.</summary>
+    Private Function Run(ParamArray args As String()) As Tuple(Of Integer, String)
+        Dim psi As New ProcessStartInfo("mono") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.Arguments = """" & GetType(ObneZo_Reports.AppMgr).Assembly.Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))
+        psi.EnvironmentVariables("OBNEZO_DB_DIR") = _dir
+        psi.EnvironmentVariables("OBNEZO_MESSAGEBOX_LOG") = _log
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p As Process = Process.Start(psi)
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            Assert.True(p.WaitForExit(120000), "the program did not end")
+            Return Tuple.Create(p.ExitCode, output)
+        End Using
+    End Function
+
+    Private Shared Function Saved(path As String) As String()
+        Return File.ReadAllLines(path.Trim().Replace("\", "/"))
+    End Function
+
+    <Fact>
+    Public Sub Pnrx_Invoice_SavesTheFilledReportAndPrintsItsPath()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'SAEGE', N'Sägewerk Berger', N'Talweg 3', N'4020', N'Linz')")
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
+        Exec("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, RE_NUMMER, BERICHTART, DATUM_RECH, BRUTTOPREIS) VALUES (1, 1, N'RE-2026-17', N'Rechnung', '2026-03-02', 1130.00)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 12.5, 1, 1000.00, 13)")
+        Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, SUBTOTAL, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 1, 12.5, 1, 1000.00, 13)")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "RECH", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Assert.Contains("Rep_RECH_1_", r.Item2)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("RE-2026-17", lines)
+        ' The timber rows from C_R_Rech.GenTabrowHolz: caption row, one row per position (the subtotal left out).
+        Assert.Contains("Menge" & vbTab & "ME" & vbTab & "Preis" & vbTab & "MwSt", lines)
+        Assert.Single(lines, Function(l) l.StartsWith("12") AndAlso l.Contains(vbTab & "Fm" & vbTab))
+    End Sub
+
+    <Fact>
+    Public Sub Pnrx_Address_SavesTheAddressReport()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'SAEGE', N'Sägewerk Berger', N'Talweg 3', N'4020', N'Linz')")
+        Exec("INSERT INTO ADR (KURZ, FIRMA) VALUES (N'ANDERE', N'Andere Firma')")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "ADR02", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("Sägewerk Berger", lines)
+        Assert.Contains("Talweg 3", lines)
+        Assert.DoesNotContain("Andere Firma", lines)
+    End Sub
+
+    <Fact>
+    Public Sub WrongArgumentCount_ShowsItsMessageAndEndsWithOne()
+        Dim r = Run(_connStr, "1")
+
+        Assert.Equal(1, r.Item1)
+        Assert.Contains("Invalid count of parameters, Count {2}", File.ReadAllText(_log))
+    End Sub
+
+    <Fact>
+    Public Sub ReportSelection_ListsTheTemplatesNotYetInXml()
+        Dim folder = Path.Combine(_dir, "templates")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "ADR02_WB.repx"), "namespace XtraReportSerialization { }")
+        File.WriteAllText(Path.Combine(folder, "RECH_NEU.repx"), "<?xml version=""1.0""?><XtraReportsLayoutSerializer />")
+        File.WriteAllText(Path.Combine(folder, "HAB_ALT.repx"), "namespace XtraReportSerialization { }")
+        File.WriteAllText(Path.Combine(folder, "HAB_ALT.BAK"), "namespace XtraReportSerialization { }")
+        LanviVo.C_SharedData.PathPrintTempLates = folder
+
+        Using f As New ObneZo_Reports.F_ReportAuswahl()
+            f.RefreshData()
+            Dim list = CType(f.Controls.Find("lcReports", True)(0), DevExpress.XtraEditors.ListBoxControl)
+            Dim names = CType(list.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(row) row("FILE_NAME").ToString()).ToList()
+            ' XML layouts are converted already; a template with a .BAK was edited already.
+            Assert.Equal({"ADR02_WB.repx"}, names)
+        End Using
+    End Sub
+End Class
