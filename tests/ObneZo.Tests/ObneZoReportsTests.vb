@@ -44,15 +44,24 @@ Public Class ObneZoReportsTests
         Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
     End Sub
 
-    ''' <summary>Runs the program with these arguments; gives its exit code and what it printed.</summary>
+    ''' <summary>Runs the program with these arguments; gives its exit code and what it printed. A dialog whose title
+    ''' starts with closeTitle is closed once it shows.</summary>
     Private Function Run(ParamArray args As String()) As Tuple(Of Integer, String)
+        Return RunClosing(Nothing, args)
+    End Function
+
+    Private Function RunClosing(closeTitle As String, ParamArray args As String()) As Tuple(Of Integer, String)
         Dim psi As New ProcessStartInfo("mono") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         psi.Arguments = """" & GetType(ObneZo_Reports.AppMgr).Assembly.Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))
         psi.EnvironmentVariables("OBNEZO_DB_DIR") = _dir
         psi.EnvironmentVariables("OBNEZO_MESSAGEBOX_LOG") = _log
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Using p As Process = Process.Start(psi)
-            Dim output As String = p.StandardOutput.ReadToEnd()
+            Dim reading = p.StandardOutput.ReadToEndAsync()
+            While closeTitle IsNot Nothing AndAlso Not p.WaitForExit(500)
+                X11Windows.CloseWindows(closeTitle)
+            End While
+            Dim output As String = reading.Result
             Assert.True(p.WaitForExit(120000), "the program did not end")
             Return Tuple.Create(p.ExitCode, output)
         End Using
@@ -101,6 +110,15 @@ Public Class ObneZoReportsTests
 
         Assert.Equal(1, r.Item1)
         Assert.Contains("Invalid count of parameters, Count {2}", File.ReadAllText(_log))
+    End Sub
+
+    <Fact>
+    Public Sub BadConnectionString_ShowsTheSqlErrorAndEndsWithOne()
+        ' The message with the stack trace is long: the program's own message form shows it (closed here as a user would).
+        Dim r = RunClosing("Fehlermeldung", "Data Source=.;Initial Catalog=NotThere;Integrated Security=True", "1", "1", "PNRX", "RECH", "", "1")
+
+        Assert.Equal(1, r.Item1)
+        Assert.Equal("", r.Item2)
     End Sub
 
     <Fact>
