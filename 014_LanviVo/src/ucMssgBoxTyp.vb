@@ -27,4 +27,9 @@ Public Enum ucMssgBoxTyp
     InformationOK = Info
     YesNo = Sicher
     WarnungF5F8 = Sicher
+    ''' <summary>
+    ''' Names the callers of 016_CylaRa pass: an info box and a warning about a failure (an error box).
+    ''' </summary>
+    Information = Info
+    Achtung = Fehler
 End Enum

@@ -3,7 +3,8 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors
 {
-    public class ListBoxControl : ListBox
+    /// <summary>A list box; items, DataSource, DisplayMember and the selection are those of ListBox.</summary>
+    public class ListBoxControl : ListBox, System.ComponentModel.ISupportInitialize
     {
         public bool IncrementalSearch { get; set; }
         public bool ItemAutoHeight { get; set; }
@@ -11,5 +12,9 @@ namespace DevExpress.XtraEditors
         public void UnSelectAll() { ClearSelected(); }
         public void MakeItemVisible(int index) { if (index >= 0 && index < Items.Count) TopIndex = index; }
         public int FindItem(int startIndex, bool upDown, System.Predicate<object> match) { for (int i = System.Math.Max(0, startIndex); i < Items.Count; i++) if (match(Items[i])) return i; return -1; }
+        public void BeginInit() { }
+        public void EndInit() { }
+        /// <summary>The value (ValueMember) of the item at the index.</summary>
+        public object GetItemValue(int index) { return index < 0 || index >= Items.Count ? null : FilterItemOnProperty(Items[index], ValueMember); }
     }
 }
