@@ -17,7 +17,13 @@ namespace DevExpress.XtraEditors.Repository
             get => _maxLength;
             set { _maxLength = value; if (base.OwnerEdit is TextBox t) t.MaxLength = value > 0 ? value : 32767; }
         }
-        public char PasswordChar { get; set; }
+        private char _passwordChar;
+        /// <summary>Passed on to the owning text box; '\0' shows the text.</summary>
+        public char PasswordChar
+        {
+            get => _passwordChar;
+            set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
+        }
         public bool AllowNullInput { get; set; } = true;
         public virtual bool UseSystemPasswordChar { get; set; }
         public string NullText { get; set; } = "";
