@@ -27,4 +27,5 @@ Public Enum ucMssgBoxTyp
     InformationOK = Info
     YesNo = Sicher
     WarnungF5F8 = Sicher
+    Err = Fehler
 End Enum

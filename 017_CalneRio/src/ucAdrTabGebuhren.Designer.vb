@@ -1,6 +1,5 @@
 Imports DevExpress.XtraEditors
 Imports LanreTo
-Imports LanreTo.DataAction
 
 Imports System.ComponentModel
 Imports MidetorNGrep

@@ -2,6 +2,7 @@
 // DATEDIFF, DATEPART, YEAR/MONTH/DAY, LEFT/RIGHT, CHARINDEX), as SQLite functions that TSql calls.
 using System;
 using System.Globalization;
+using System.Linq;
 using Mono.Data.Sqlite;
 
 namespace Microsoft.Data.SqlClient
@@ -15,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -207,6 +208,37 @@ namespace Microsoft.Data.SqlClient
                 int start = args.Length > 2 && !(args[2] is DBNull) ? Math.Max(1, Convert.ToInt32(args[2])) : 1;
                 if (start > s.Length) return 0L;
                 return (long)(s.IndexOf(find, start - 1, StringComparison.OrdinalIgnoreCase) + 1);
+            }
+        }
+    
+        private static double[] WktNumbers(object wkt) =>
+            System.Text.RegularExpressions.Regex.Matches(Text(wkt) ?? "", @"-?\d+(\.\d+)?([eE][-+]?\d+)?").Cast<System.Text.RegularExpressions.Match>()
+                .Select(m => double.Parse(m.Value, CultureInfo.InvariantCulture)).ToArray();
+
+        /// <summary>tsql_geo_envpoint(wkt, n, 'X'|'Y'): point n (1..4, counter-clockwise from the lower left) of the envelope.</summary>
+        [SqliteFunction(Name = "tsql_geo_envpoint", Arguments = 3, FuncType = FunctionType.Scalar)]
+        private sealed class GeoEnvPoint : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                var n = WktNumbers(a[0]);
+                if (n.Length < 2) return DBNull.Value;
+                var xs = n.Where((v, i) => i % 2 == 0).ToArray(); var ys = n.Where((v, i) => i % 2 == 1).ToArray();
+                int p = Convert.ToInt32(a[1]);
+                bool x = string.Equals(Text(a[2]), "X", StringComparison.OrdinalIgnoreCase);
+                if (x) return p == 2 || p == 3 ? xs.Max() : xs.Min();
+                return p == 3 || p == 4 ? ys.Max() : ys.Min();
+            }
+        }
+
+        /// <summary>tsql_geo_type(wkt): the geometry type name of WKT text (Polygon, Point, ...).</summary>
+        [SqliteFunction(Name = "tsql_geo_type", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GeoType : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                var m = System.Text.RegularExpressions.Regex.Match(Text(a[0]) ?? "", @"^\s*(\w+)");
+                return m.Success ? (object)m.Groups[1].Value : DBNull.Value;
             }
         }
     }

@@ -14,9 +14,6 @@ namespace DevExpress.XtraBars
         public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         public object Tag { get; set; }
-        /// <summary>Never hides the tool strip item; the other values show it.</summary>
-        public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
-        private BarItemVisibility _visibility = BarItemVisibility.Always;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }

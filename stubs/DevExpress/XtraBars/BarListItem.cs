@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.BarListItem.
+namespace DevExpress.XtraBars
+{
+    public class BarListItem : BarItem
+    {
+    }
+}

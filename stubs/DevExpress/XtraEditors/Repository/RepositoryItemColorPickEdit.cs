@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemColorPickEdit.
+using System.Drawing;
+using DevExpress.XtraEditors.Popup;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemColorPickEdit : RepositoryItemPopupBase
+    {
+        public Color AutomaticColor { get; set; }
+        public ColorDialogType ColorDialogType { get; set; }
+    }
+}
