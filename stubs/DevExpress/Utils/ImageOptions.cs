@@ -17,6 +17,7 @@ namespace DevExpress.Utils
         public Svg.SvgImage SvgImage { get; set; }
         public Size SvgImageSize { get; set; }
         public string ImageKey { get; set; } = "";
+        public string LargeImageKey { get; set; } = "";
         protected bool HasSvgBitmap { get { return false; } }
         protected bool HasImageUriImage { get { return false; } }
         protected void SetValue<T>(ref T field, T value, string name)

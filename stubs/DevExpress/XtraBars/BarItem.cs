@@ -29,6 +29,8 @@ namespace DevExpress.XtraBars
         public BarItemPaintStyle PaintStyle { get; set; }
         public BarItemLinkAlignment Alignment { get; set; }
         public string ShortcutKeyDisplayString { get; set; } = "";
+        /// <summary>The item of a link; the links of the stand-in's link collections are the items themselves.</summary>
+        public BarItem Item => this;
         public DevExpress.Utils.DefaultBoolean ShowItemShortcut { get; set; }
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip

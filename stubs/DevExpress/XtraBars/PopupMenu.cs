@@ -13,6 +13,9 @@ namespace DevExpress.XtraBars
         public PopupMenu(IContainer container) : this() { if (container != null) container.Add(this); }
         public LinksInfo LinksPersistInfo { get; private set; }
         public BarManager Manager { get; set; }
+        public DevExpress.XtraBars.Ribbon.RibbonControl Ribbon { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
         public string Name { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
         public void ShowPopup(Point screenPos)

@@ -9,5 +9,6 @@ namespace DevExpress.XtraGrid
     public class ControlNavigator
     {
         public NavigatorButtons Buttons { get; } = new NavigatorButtons();
+        public string TextStringFormat { get; set; } = "";
     }
 }

@@ -24,6 +24,12 @@ namespace DevExpress.XtraBars.Ribbon
         /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>
         public RibbonBarManager Manager { get; }
         public int MaxItemId { get; set; }
+        public object Images { get; set; }
+        public object LargeImages { get; set; }
+        public RibbonStatusBar StatusBar { get; set; }
+        public DefaultBoolean ShowApplicationButton { get; set; }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public BarItemLinkCollection PageHeaderItemLinks { get; } = new BarItemLinkCollection();
         public RibbonControlStyle RibbonStyle { get; set; }
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }

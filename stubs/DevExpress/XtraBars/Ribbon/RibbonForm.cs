@@ -6,5 +6,6 @@ namespace DevExpress.XtraBars.Ribbon
     public class RibbonForm : XtraForm
     {
         public RibbonControl Ribbon { get; set; }
+        public RibbonStatusBar StatusBar { get; set; }
     }
 }

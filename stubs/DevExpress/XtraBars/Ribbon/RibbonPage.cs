@@ -9,5 +9,6 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupCollection Groups { get; } = new RibbonPageGroupCollection();
         public string Name { get; set; } = "";
         public string Text { get; set; } = "";
+        public bool Visible { get; set; } = true;
     }
 }

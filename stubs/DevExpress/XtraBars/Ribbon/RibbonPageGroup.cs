@@ -14,6 +14,7 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;
+        public bool AllowTextClipping { get; set; } = true;
         /// <summary>Raised when the caption button of the group is clicked.</summary>
         public event RibbonPageGroupEventHandler CaptionButtonClick;
         public void PerformCaptionButtonClick() { CaptionButtonClick?.Invoke(this, new RibbonPageGroupEventArgs(this)); }
