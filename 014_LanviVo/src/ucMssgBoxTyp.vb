@@ -32,4 +32,5 @@ Public Enum ucMssgBoxTyp
     ''' </summary>
     Information = Info
     Achtung = Fehler
+    Err = Fehler
 End Enum

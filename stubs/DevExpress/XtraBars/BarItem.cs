@@ -14,7 +14,7 @@ namespace DevExpress.XtraBars
         public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         public object Tag { get; set; }
-        /// <summary>Never hides the tool strip item; the other values show it.</summary>
+        /// <summary>Never hides the item's button; the other values show it.</summary>
         public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
         private BarItemVisibility _visibility = BarItemVisibility.Always;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
@@ -29,6 +29,8 @@ namespace DevExpress.XtraBars
         public BarItemPaintStyle PaintStyle { get; set; }
         public BarItemLinkAlignment Alignment { get; set; }
         public string ShortcutKeyDisplayString { get; set; } = "";
+        /// <summary>The item of a link; the links of the stand-in's link collections are the items themselves.</summary>
+        public BarItem Item => this;
         public DevExpress.Utils.DefaultBoolean ShowItemShortcut { get; set; }
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip
