@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Security.Cryptography
 Imports CalbeTra
 Imports Xunit
@@ -46,6 +49,84 @@ Public Class CalbeTraTests
         Assert.True(lResult.HasError("FE-PW-09"))
         Assert.False(lResult.HasError("FE-PW-06"))
         Assert.True(lValidator.Validate("").HasError("FE-PW-04"))
+    End Sub
+
+    <Fact>
+    Public Sub Format_PathVariablesAndUniqueFileName()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "calbetra_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim oldTemp As String = Environment.GetEnvironmentVariable("TEMP")
+        Try
+            Environment.SetEnvironmentVariable("TEMP", dir)
+            Assert.Equal(dir & "\Druck\", c_format.PathEnviroVariables("%TEMP%\Druck", True))
+            Assert.Equal(dir & "/a", c_format.PathEnviroVariables("%temp%/a"))
+            Assert.Equal("%Temp%/a", c_format.PathEnviroVariables("%Temp%/a"))
+
+            Dim report As String = Path.Combine(dir, "report.pdf")
+            Assert.Equal(report, c_format.setUniqueFileName(report))
+            File.WriteAllText(report, "")
+            File.WriteAllText(Path.Combine(dir, "report_1.pdf"), "")
+            Assert.Equal(Path.Combine(dir, "report_2.pdf"), c_format.setUniqueFileName(report))
+        Finally
+            Environment.SetEnvironmentVariable("TEMP", oldTemp)
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MailClient_SendsTheMailToTheSmtpServerOfTheSettings()
+        ' A tiny SMTP server on this machine that records the commands and the message.
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
+        Dim commands As New List(Of String)
+        Dim message As New Text.StringBuilder
+        Dim server = Threading.Tasks.Task.Run(Sub()
+                                  Using tcp As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = tcp.GetStream()
+                                      Dim reader As New StreamReader(stream, Text.Encoding.ASCII)
+                                      Dim writer As New StreamWriter(stream, Text.Encoding.ASCII) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                      writer.WriteLine("220 localhost ESMTP")
+                                      Dim inData As Boolean = False
+                                      Do
+                                          Dim line As String = reader.ReadLine()
+                                          If line Is Nothing Then Exit Do
+                                          If inData Then
+                                              If line = "." Then
+                                                  inData = False
+                                                  writer.WriteLine("250 OK")
+                                              Else
+                                                  message.AppendLine(line)
+                                              End If
+                                          Else
+                                              commands.Add(line)
+                                              If line.StartsWith("DATA", StringComparison.OrdinalIgnoreCase) Then
+                                                  inData = True
+                                                  writer.WriteLine("354 End data with <CR><LF>.<CR><LF>")
+                                              ElseIf line.StartsWith("QUIT", StringComparison.OrdinalIgnoreCase) Then
+                                                  writer.WriteLine("221 Bye")
+                                                  Exit Do
+                                              Else
+                                                  writer.WriteLine("250 OK")
+                                              End If
+                                          End If
+                                      Loop
+                                  End Using
+                              End Sub)
+        Try
+            Dim settings As New C_MailConfigaration("127.0.0.1", port.ToString()) With {.UseUserCredentials = False, .SmtpUserName = "versand@forst.example", .SmtpFrom = "versand@forst.example"}
+            Dim data As New C_MailData("kunde@holz.example") With {.MailSubject = "Holzliste 7", .MailBody = "Guten Tag"}
+            Dim client As New C_MailClient(settings, data)
+
+            Assert.True(client.SendEmail(), client.ErrorMessage)
+            Assert.True(server.Wait(10000))
+            Assert.Contains("RCPT TO:<kunde@holz.example>", commands)
+            Dim text As String = message.ToString()
+            Assert.Contains("Subject: Holzliste 7", text)
+            Assert.Contains("To: kunde@holz.example", text)
+            Assert.Contains("From: versand@forst.example", text)
+        Finally
+            listener.Stop()
+        End Try
     End Sub
 
 End Class

@@ -60,4 +60,11 @@ Public Class GalleZaTests
         Assert.Equal(back.Points(0).Point_X, back.Points(3).Point_X)
         Assert.Equal("Wald", back.Properties("NAME"))
     End Sub
+
+    <Fact>
+    Public Sub CoordinateIsParsedFromDegreesMinutesSeconds()
+        Assert.Equal(48.2083333, CDbl(C_GeoComm.Parse("48°12'30"" N")), 6)
+        Assert.Equal(-11.5125, CDbl(C_GeoComm.Parse("11°30'45"" W")), 6)
+        Assert.Throws(Of FormatException)(Function() C_GeoComm.Parse("Nord"))
+    End Sub
 End Class

@@ -71,4 +71,49 @@ Partial Public Class LanviVoTests
         Assert.False(C_Rights.IsNodeVisible("WALDPFLEGEVERTRAGE"))
     End Sub
 
+    Private Function WithMessageLog(action As Action) As String
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        Try
+            action()
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+        Return If(File.Exists(log), File.ReadAllText(log), "")
+    End Function
+
+    <Fact>
+    Public Sub Meldung_ShowsTheTextOfItsCodeFromMELDUNGEN()
+        C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'IN-VO-07', N'Los {0} gespeichert', N'Los {0} gespeichert')")
+        Dim result As MsgBoxResult
+        Dim shown As String = WithMessageLog(Sub() result = C_MssgBox.Meldung("IN-VO-07{12}"))
+        Assert.Equal(MsgBoxResult.Ok, result)
+        Assert.Contains("   IN-VO-07" & Environment.NewLine & "Los 12 gespeichert", shown)
+    End Sub
+
+    <Fact>
+    Public Sub LockOnLizenz_RefusesAModuleWithoutLicence()
+        C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'FE-GL-29', N'{1}: {2} Lizenzen', N'{1}: {2} Lizenzen')")
+        C_SharedData.LizenzFill()
+        Dim granted As Boolean = True
+        Dim shown As String = WithMessageLog(Sub() granted = C_Lock.LockOn_Lizenz("HOLZ"))
+        Assert.False(granted)
+        Assert.Contains("HOLZ: 0 Lizenzen", shown)
+        Assert.Equal(0, CInt(C_Data.Table("SELECT COUNT(*) FROM LOCK_USERS WHERE ID_LIZENZ_MODULE IS NOT NULL").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Position_FormPositionAndSizeSavedAndRestored()
+        Using f As New DevExpress.XtraEditors.XtraForm With {.Name = "F_PosTest", .StartPosition = FormStartPosition.Manual}
+            f.Location = New Point(120, 80)
+            f.Size = New Size(400, 300)
+            C_Position.SaveFormDX(f)
+        End Using
+        Using f As New DevExpress.XtraEditors.XtraForm With {.Name = "F_PosTest", .StartPosition = FormStartPosition.Manual}
+            C_Position.LoadFormDX(f)
+            Assert.Equal(New Point(120, 80), f.Location)
+            Assert.Equal(New Size(400, 300), f.Size)
+        End Using
+    End Sub
+
 End Class

@@ -1,0 +1,2 @@
+-- wfp_POSITION_UPD @VALUE_OBJECT, @ID: replaces the saved layout of row @ID.
+UPDATE POSITION SET VALUE_OBJECT = @VALUE_OBJECT WHERE ID = @ID;
