@@ -13,5 +13,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public event System.EventHandler Restored;
         internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }
         internal void RaiseRestored() { Restored?.Invoke(this, System.EventArgs.Empty); }
+        public DocumentManager Manager { get; set; }
     }
 }
