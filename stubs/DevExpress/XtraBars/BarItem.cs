@@ -21,9 +21,6 @@ namespace DevExpress.XtraBars
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public event ItemClickEventHandler ItemClick;
-        /// <summary>Never hides the item's button; the other values show it.</summary>
-        public BarItemVisibility Visibility { get => visibility; set { visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
-        private BarItemVisibility visibility = BarItemVisibility.Always;
         public DevExpress.XtraBars.Ribbon.RibbonItemStyles RibbonStyle { get; set; }
         public bool CausesValidation { get; set; }
         public bool AllowTextClipping { get; set; } = true;

@@ -78,6 +78,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
+        public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
         internal GridViewMenu RaiseColumnMenu(GridColumn column)
