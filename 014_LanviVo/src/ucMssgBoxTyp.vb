@@ -18,4 +18,29 @@ Public Enum ucMssgBoxTyp
     ucOk_Error = Fehler
     UserInfo = Info
     ucOk_Information = Info
+    ''' <summary>
+    ''' Names 013_LanreTo passes: error, important (OK only), info and yes/no boxes.
+    ''' </summary>
+    App_Error = Fehler
+    FehlerOK = Fehler
+    Wichtig = Fehler
+    InformationOK = Info
+    YesNo = Sicher
+    WarnungF5F8 = Sicher
+    ''' <summary>
+    ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
+    ''' </summary>
+    Kritisch = Fehler
+    ErrOk = Fehler
+    Err = Fehler
+    Abbruch = Fehler
+    ShowExcl = Fehler
+    Exclamation = Fehler
+    Warnung = Fehler
+    OK = Info
+    ok_ = Info
+    Information = Info
+    JaNein = Sicher
+    Frage = Sicher
+    Abfrage = Sicher
 End Enum

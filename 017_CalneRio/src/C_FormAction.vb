@@ -967,11 +967,11 @@ Partial Public Class C_FormAction
             CType(c, ObraBex.ucRTF).ShowFormCustString(AddressOf Me.RunStringForm)
             CType(c, ObraBex.ucRTF).ShowHelpSystem(AddressOf Me.RunHelpSystem)
 
-        ElseIf TypeOf c Is ObraBex.IWfpControls Then
+        ElseIf TypeOf c Is ObraBex.IMidetorControls Then
 
-            CType(c, ObraBex.IWfpControls).SetToolTipDelegate(AddressOf Me.RunToolTipForm)
-            CType(c, ObraBex.IWfpControls).SetCustStringDelegate(AddressOf Me.RunStringForm)
-            CType(c, ObraBex.IWfpControls).SetHelpSystemDelegate(AddressOf Me.RunHelpSystem)
+            CType(c, ObraBex.IMidetorControls).SetToolTipDelegate(AddressOf Me.RunToolTipForm)
+            CType(c, ObraBex.IMidetorControls).SetCustStringDelegate(AddressOf Me.RunStringForm)
+            CType(c, ObraBex.IMidetorControls).SetHelpSystemDelegate(AddressOf Me.RunHelpSystem)
 
         ElseIf TypeOf c Is DevExpress.XtraEditors.LabelControl Then
             Dim ctrName As String
@@ -1021,8 +1021,8 @@ Partial Public Class C_FormAction
 
         'Evtl. Control im Formular suchen
         Dim stringId As Integer = 0
-        If TypeOf ctrl Is ObraBex.IWfpControls Then
-            stringId = CType(ctrl, ObraBex.IWfpControls).ValueLocCaptionStringId
+        If TypeOf ctrl Is ObraBex.IMidetorControls Then
+            stringId = CType(ctrl, ObraBex.IMidetorControls).ValueLocCaptionStringId
         Else
             stringId = GetStringID(ctrl.Name, form)
         End If
@@ -1034,7 +1034,7 @@ Partial Public Class C_FormAction
             tf.Run(ctrl.Name, form)
             tf.Dispose()
             If fForm IsNot Nothing Then
-                If TypeOf ctrl Is ObraBex.IWfpControls Then
+                If TypeOf ctrl Is ObraBex.IMidetorControls Then
                     C_Loc.LoadFormStrings(fForm, form, True)
                 Else
                     C_Loc.LoadFormStrings(fForm, True)
@@ -1170,8 +1170,8 @@ Partial Public Class C_FormAction
     Private Function RunStringForm(ByVal Ctrl As Object, ByVal caption As String, ByVal form As String) As Object
 
         Dim stringId As Integer = 0
-        If TypeOf Ctrl Is ObraBex.IWfpControls Then
-            stringId = CType(Ctrl, ObraBex.IWfpControls).ValueLocCaptionStringId
+        If TypeOf Ctrl Is ObraBex.IMidetorControls Then
+            stringId = CType(Ctrl, ObraBex.IMidetorControls).ValueLocCaptionStringId
         Else
             stringId = GetStringID(Ctrl.Name, form)
         End If

@@ -148,7 +148,7 @@ Partial Public Class F_A_T_GEMARKUNG
     ''' </summary>
     Private Sub EnableButtons(ByVal Value As Boolean)
 
-		Call C_Layout.EnabledGroupBoxDX(Not Value, gcGemarkungs)
+		Call JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcGemarkungs)
 
         bbiNeu.Enabled = Not bolReadOnly And Value
         bbiBearbeiten.Enabled = Not bolReadOnly And Value And gvGemarkung.FocusedRowHandle >= 0

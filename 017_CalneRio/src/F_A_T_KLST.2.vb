@@ -49,7 +49,7 @@ Partial Public Class F_A_T_KLST
     ''' while editing.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative FocusedRowHandle means no data row is focused, so Edit and Delete stay off

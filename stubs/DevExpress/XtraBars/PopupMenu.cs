@@ -16,6 +16,7 @@ namespace DevExpress.XtraBars
         public DevExpress.XtraBars.Ribbon.RibbonControl Ribbon { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
         public string Name { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
         public void ShowPopup(Point screenPos)

@@ -5,5 +5,6 @@ namespace DevExpress.XtraEditors
     public class ControlNavigator
     {
         public NavigatorButtons Buttons { get; } = new NavigatorButtons();
+        public string TextStringFormat { get; set; } = "";
     }
 }

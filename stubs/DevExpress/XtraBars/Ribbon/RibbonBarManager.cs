@@ -12,5 +12,7 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControl Ribbon { get; }
         /// <summary>Every bar item of the ribbon (the ribbon's Items).</summary>
         public RibbonBarItems Items { get { return Ribbon.Items; } }
+        /// <summary>The link under the mouse; none is tracked.</summary>
+        public BarItem HighlightedLink { get { return null; } }
     }
 }

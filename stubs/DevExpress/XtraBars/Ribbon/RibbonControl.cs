@@ -23,6 +23,8 @@ namespace DevExpress.XtraBars.Ribbon
         public new RibbonBarItems Items => _items;
         /// <summary>The ribbon's bar manager; its Items are the ribbon's items.</summary>
         public RibbonBarManager Manager { get; }
+        /// <summary>Raised before the ribbon's right-click menu is shown; the stand-in shows none.</summary>
+        public event RibbonCustomizationMenuEventHandler ShowCustomizationMenu;
         public int MaxItemId { get; set; }
         public object Images { get; set; }
         public object LargeImages { get; set; }
