@@ -19,7 +19,7 @@ Partial Public Class F_ADR_Anderung
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Select Case xtcAdr.SelectedTabPage.Name
             Case xtpZert.Name               'zertifikate
-                If C_Layout.RequiredCheckDX("", gcZerti) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcZerti) = False Then Exit Sub
                 Dim dt As DataTable = gcZert.DataSource
                 Dim newRow As DataRow
                 ' The "NEW" tag on bbiNeu decides between appending a row and overwriting the
@@ -52,7 +52,7 @@ Partial Public Class F_ADR_Anderung
                 gvZert.RefreshData()
 
             Case xtpBeitrage.Name               'beiträge
-                If C_Layout.RequiredCheckDX("", gcBeitrages) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcBeitrages) = False Then Exit Sub
                 ' True means a contribution of this type already exists for the same forest type.
                 ' The save is refused and focus goes back to the type field.
                 If UniqueBeitrag() = True Then
@@ -91,14 +91,14 @@ Partial Public Class F_ADR_Anderung
                 gvBeitrag.RefreshData()
 
             Case xtpGebuhren.Name               'gebuhren
-                If C_Layout.RequiredCheckDX("", gcGebuhr) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcGebuhr) = False Then Exit Sub
                 ' Fees are written straight to ADR_GEBUHREN_FBG through the focused row's ID and
                 ' then reloaded. Certificates and contributions change only the grid's DataTable.
                 ' A focused row is required here.
                 Dim ID As Integer = CInt(gvGebuhren.GetDataRow(gvGebuhren.FocusedRowHandle).Item("ID").ToString)
                 ' Each pair maps a table column to the control that supplies its value.
                 Dim arrControl(,) As Object = {{"NAME", uctGebuhrBezeich}, {"KENNZEICHEN", uctGebuhrKennzeich}, {"WERT", ucnGebuhrWert}}
-                Call C_Layout.ExecuteFormatSQL("ADR_GEBUHREN_FBG", "ID", ID, arrControl)
+                Call LanviVo.C_Layout.ExecuteFormatSQL("ADR_GEBUHREN_FBG", "ID", ID, arrControl)
 
                 EnableButtons(True)
                 Call RefreshGebuhren(ID)

@@ -59,8 +59,8 @@ Partial Public Class F_A_CONTROLS_TOOLTIP
     ''' False is the reverse.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX((Not pValue), gcToolTip)
-        C_Layout.EnabledGroupBoxDX(pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX((Not pValue), gcToolTip)
+        JalviVia.C_Layout.EnabledGroupBoxDX(pValue, gcMain)
 
         ' Editing needs a writable dialog, browse mode and a focused data row; a negative row
         ' handle means no data row is focused.

@@ -54,7 +54,7 @@ Partial Public Class F_A_CustStrings
     Private Sub EnableButtons(pValue As Boolean)
         ' True means view mode: the group box is locked and only Edit, Delete and Close can be
         ' used. Edit and Delete stay off for read-only calls.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiBearbeiten.Enabled = Not bolReadOnly And pValue
         bbiSpeichern.Enabled = Not pValue

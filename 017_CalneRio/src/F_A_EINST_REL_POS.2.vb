@@ -8,6 +8,7 @@ Imports CalbeTra.C_Uni
 Imports JalviVia
 Imports JalviVia.C_Layout
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_EINST_REL_POS
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -160,14 +160,14 @@ Partial Public Class F_A_EINST_REL_POS
 
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             Dim ID As Integer
             With gvEinstRelPos.GetDataRow(gvEinstRelPos.FocusedRowHandle)
                 ' The ID text is implicitly converted to Integer.
                 ID = .Item("ID").ToString
             End With
 
-            C_Layout.ExecuteFormatSQL("EINST_REL_POS", "ID", ID, _
+            LanviVo.C_Layout.ExecuteFormatSQL("EINST_REL_POS", "ID", ID, _
             {{"ID", ucnID},
              {"MODUL", uctModul.Value},
              {"POS", ucnPOS},

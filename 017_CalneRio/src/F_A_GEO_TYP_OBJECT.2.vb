@@ -15,6 +15,7 @@ Imports JalviVia.C_Layout
 Imports ObraBex.BaseEnum
 Imports DorlaVex.C_Data
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_GEO_TYP_OBJECT
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

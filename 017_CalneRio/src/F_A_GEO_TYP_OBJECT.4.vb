@@ -24,7 +24,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
         Select Case xtcGeoTypObject.SelectedTabPage.Name
             Case xtpKopf.Name
-                If C_Layout.RequiredCheckDX("", Me.gcKopf) = False Then
+                If LanviVo.C_Layout.RequiredCheckDX("", Me.gcKopf) = False Then
                     Exit Sub
                 End If
                 ' The physical name is joined into DDL text, so only ASCII letters, digits and
@@ -72,7 +72,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
 
                     ' This runs after the commit, so it is not covered by the rollback above.
-                    C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_TABLE", "ID", Me.IdGeoTypObject_TABLE, New Object(,) _
+                    LanviVo.C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_TABLE", "ID", Me.IdGeoTypObject_TABLE, New Object(,) _
                       {{"LDNR", ucnTableLDNR},
                        {"BEMERKUNG", ucrBemerkungKopf},
                        {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
@@ -138,7 +138,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
                         C_Data.ExecuteSQL(strStandardSQLFK)
 
-                        C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_TABLE", "ID", Me.IdGeoTypObject_TABLE, New Object(,) _
+                        LanviVo.C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_TABLE", "ID", Me.IdGeoTypObject_TABLE, New Object(,) _
                         {{"TABLE_NAME_LOGIC", uctTableNameLogic},
                          {"TABLE_NAME_PHYSICAL", uctTableNamePhysical_prefix.Value & uctTableNamePhysical.Value},
                          {"LDNR", ucnTableLDNR},
@@ -161,7 +161,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
                 ' before this line.
                 uctTableNamePhysical.Tag = uctTableNamePhysical.Value
             Case xtpField.Name
-                If C_Layout.RequiredCheckDX("", Me.gcMain) = False Then
+                If LanviVo.C_Layout.RequiredCheckDX("", Me.gcMain) = False Then
                     Exit Sub
                 End If
 
@@ -334,7 +334,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
                         ' Controls are passed so their current values are written into the catalog
                         ' row, inside the same transaction as the DDL.
-                        C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_FIELD", "ID", id, New Object(,) _
+                        LanviVo.C_Layout.ExecuteFormatSQL("GEO_TYP_OBJECT_FIELD", "ID", id, New Object(,) _
                         {{"FIELD_NAME_LOGIC", uctFieldNameLogic},
                          {"FIELD_NAME_PHYSICAL", uctFieldNamePhysical},
                          {"DATA_TYPE", uctDataType},

@@ -16,6 +16,7 @@ Imports JalviVia.C_PrintXtra
 Imports Microsoft.Data.SqlClient
 Imports GMap.NET.WindowsForms
 Imports GMap.NET
+Imports DorlaVex.C_Data
 
 Partial Public Class F_A_GTO
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

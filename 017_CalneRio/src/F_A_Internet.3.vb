@@ -34,7 +34,7 @@ Partial Public Class F_A_Internet
                 'Proxy settings
                 If uccProxy.ValueChecked Then
                     ' Missing required proxy fields abort the test before any call.
-                    If C_Layout.RequiredCheckDX("", gcProxy) Then
+                    If LanviVo.C_Layout.RequiredCheckDX("", gcProxy) Then
                         ' An empty port field is passed as 0.
                         C_WebService.SetProxy(uctProxyUrl.Value, CInt(If(ucnProxyPort.Value = "", 0, ucnProxyPort.Value)), uctProxyUser.Value, uctProxyPsw.Value)
                     Else
@@ -82,7 +82,7 @@ Partial Public Class F_A_Internet
                 Try
                     'Proxy settings
                     If uccProxy.ValueChecked Then
-                        If C_Layout.RequiredCheckDX("", gcProxy) Then
+                        If LanviVo.C_Layout.RequiredCheckDX("", gcProxy) Then
                             C_WebService.SetProxy(uctProxyUrl.Value, CInt(If(ucnProxyPort.Value = "", 0, ucnProxyPort.Value)), uctProxyUser.Value, uctProxyPsw.Value)
                         Else
                             Exit Sub

@@ -60,7 +60,7 @@ Partial Public Class F_A_KAUFNUMMER
 
 
         'GroupBox enabled/schreibschutz
-        C_Layout.EnabledGroupBoxDX(Not Value, gcKaufNr)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcKaufNr)
 
         ' Read-only mode disables New, Edit, Delete and Select, so no row can be picked. Close,
         ' Export and Print follow Value alone.

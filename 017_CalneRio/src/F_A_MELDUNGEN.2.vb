@@ -45,7 +45,7 @@ Partial Public Class F_A_MELDUNGEN
     ''' </summary>
     Private Sub EnableButtons(ByVal Value As Boolean)
 
-        C_Layout.EnabledGroupBoxDX(Not Value, gcMeldungTyp)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcMeldungTyp)
 
         ' Editing needs a writable form and a focused data row; negative handles are group rows or
         ' no row at all.

@@ -85,7 +85,7 @@ Partial Public Class F_A_TSM_KLR_SOLLSTUNDEN
 		' A Tag of "NEW" (set by Neu, cleared by Bearbeiten) means the header fields are saved as
 		' a new year; otherwise the edited grid rows are saved.
 		If bbiNeu.Tag = "NEW" Then
-			If Not C_Layout.RequiredCheckDX("", gcForm) Then Exit Sub
+			If Not LanviVo.C_Layout.RequiredCheckDX("", gcForm) Then Exit Sub
 			' Years before 2000 are rejected.
 			If ucnJahr.Value < 2000 Then
 				C_MssgBox.Meldung("FE-GL-35{" & ucnJahr.ValueCaption & "}", ucMssgBoxTyp.Warnung, "", "")
@@ -132,7 +132,7 @@ Partial Public Class F_A_TSM_KLR_SOLLSTUNDEN
 				' recalculated target hours are stored.
 				If gvSolstunden.GetRowCellValue(i, "ANDERUNG") Then
 					work_ID = gvSolstunden.GetDataRow(i).Item("ID").ToString
-					C_Layout.ExecuteFormatSQL("TSM_KLR_SOLLSTUNDEN", "ID", work_ID, {
+					LanviVo.C_Layout.ExecuteFormatSQL("TSM_KLR_SOLLSTUNDEN", "ID", work_ID, {
 												{"TAGESARBEITZEIT", gvSolstunden.GetRowCellValue(i, "TAGESARBEITZEIT")},
 												{"SOLLSTUNDEN", gvSolstunden.GetRowCellValue(i, "SOLLSTUNDEN")}
 						})

@@ -16,6 +16,7 @@ Imports WfpDAL
 Imports DorlaVex
 Imports WfpDocu
 Imports WfpLocCore
+Imports WfpLocCore.C_Loc
 
 
 Partial Public Class F_A_TSP_HS_TABELEN

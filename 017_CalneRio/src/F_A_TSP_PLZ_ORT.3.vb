@@ -197,7 +197,7 @@ Partial Public Class F_A_TSP_PLZ_ORT
         Dim SQL As String
         Dim Proc As String
         '
-        If C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
         '
         If uctORT.Value = "" And uchBundesland.ValueID = "" And uchLandkreis.ValueID = "" Then
             ' At least one of place, state or district must be filled. The message lists the three
@@ -231,7 +231,7 @@ Partial Public Class F_A_TSP_PLZ_ORT
 
         SQL = "TSP_PLZ_ORT"
         ' Runs for both insert and update, keyed by the row ID worked out above.
-        C_Layout.ExecuteFormatSQL(SQL, "ID", RowIDInt32, New Object(,) {{"PLZ", uctPLZ},
+        LanviVo.C_Layout.ExecuteFormatSQL(SQL, "ID", RowIDInt32, New Object(,) {{"PLZ", uctPLZ},
                                                                         {"ORT", uctORT},
                                                                         {"ID_T_NATIONEN", uchNationen},
                                                                         {"ID_T_BUNDESLAND", uchBundesland},

@@ -13,7 +13,7 @@ Partial Public Class F_A_TSP_RINDENABZUG
     End Sub
 
     Private Sub bbiBearbeiten_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             EnableButtons(False)
         End If
     End Sub

@@ -39,7 +39,7 @@ Partial Public Class F_A_TSP_UFAKT_MWH
     ''' only while editing.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not (pValue), gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not (pValue), gcMain)
         bbiNeu.Enabled = Not (bolReadOnly) And pValue
         ' FocusedRowHandle is negative for an empty grid or a group row, so edit, delete and copy
         ' need a focused data row.

@@ -12,6 +12,9 @@ Imports ValvaLia
 Imports DorlaVex
 Imports WfpLocCore
 Imports Microsoft.Data.SqlClient
+Imports LanviVo.C_Comm
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
 
 Partial Public Class F_A_TSP_UFAKT_MWH
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -210,7 +213,7 @@ Partial Public Class F_A_TSP_UFAKT_MWH
 
         ' If this check or the duplicate check fails, nothing changes and edit mode stays on.
         ' FormClosing relies on this to tell whether the save went through.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             ' The key is ORDNUNG, wood species, grade, size class and unit. The four factors are
             ' not part of it.
             If UniqueValue() Then

@@ -70,7 +70,7 @@ Partial Public Class F_A_TSP_UFAKT_TRANSP
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
 
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative row handle means no data row is focused, as in an empty grid, so edit, delete
         ' and copy stay off.

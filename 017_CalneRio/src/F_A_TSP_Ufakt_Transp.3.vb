@@ -160,7 +160,7 @@ Partial Public Class F_A_TSP_UFAKT_TRANSP
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             If CBool(UniqueValue()) Then
                 C_MssgBox.Meldung("FE-SD-01{" & ucnOrdnung.ValueCaption & " + " & uchHA.ValueCaption & " + " & uchHS.ValueCaption & " + " & uchGKL.ValueCaption & " + " & uchME.ValueCaption & "}", LanviVo.ucMssgBoxTyp.Warning, "", "")
                 ucnOrdnung.Focus()

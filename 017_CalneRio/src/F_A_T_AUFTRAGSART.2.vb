@@ -36,7 +36,7 @@ Partial Public Class F_A_T_AUFTRAGSART
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
 
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Editing and deleting need a focused data row with a non-null ID. Negative handles, such

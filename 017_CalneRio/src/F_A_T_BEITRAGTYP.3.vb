@@ -144,7 +144,7 @@ Partial Public Class F_A_T_BEITRAGTYP
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         ' Each failed check leaves Save enabled. FormClosing relies on that to tell that the save
         ' did not happen.
-        If C_Layout.RequiredCheckDX("", gcBeitragsTyp) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcBeitragsTyp) = False Then Exit Sub
         If UniqueNummer() = True Then
             C_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.OK, "", "")
             ucnNummer.Focus()
@@ -176,7 +176,7 @@ Partial Public Class F_A_T_BEITRAGTYP
             ' In edit mode the WHERE key is taken from the grid row, not from the editor.
             _ID = gvBeitragtyp.GetDataRow(gvBeitragtyp.FocusedRowHandle)("ID").ToString
 
-            C_Layout.ExecuteFormatSQL("T_BEITRAGTYP", "ID", _ID,
+            LanviVo.C_Layout.ExecuteFormatSQL("T_BEITRAGTYP", "ID", _ID,
                                     {{"ID", ucnID} _
                                    , {"NUMMER", ucnNummer} _
                                    , {"KURZ", uctKurz} _

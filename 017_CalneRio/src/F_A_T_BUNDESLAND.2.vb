@@ -61,7 +61,7 @@ Partial Public Class F_A_T_BUNDESLAND
     Private Sub EnableButtons(pValue As Boolean)
 
         ' UserControls aktivieren/deaktivieren
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         ' Barbuttons aktivieren/deaktivieren
         bbiNeu.Enabled = Not isReadOnly And pValue

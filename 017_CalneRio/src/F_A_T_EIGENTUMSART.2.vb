@@ -52,7 +52,7 @@ Partial Public Class F_A_T_EIGENTUMSART
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
 
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcEigentum)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcEigentum)
 
         bbiNeu.Enabled = (Not isReadOnly) And pValue
         ' Negative row handles mean no data row is focused, so edit and delete stay disabled on an

@@ -115,7 +115,7 @@ Partial Public Class F_A_T_FBW_SCHICHT
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If Not C_Layout.RequiredCheckDX(, gcMain) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX(, gcMain) Then Exit Sub
 
         'unique check
         If UniqueValue() Then
@@ -147,7 +147,7 @@ Partial Public Class F_A_T_FBW_SCHICHT
         End If
 
         Dim IDx As String = ID
-        C_Layout.ExecuteFormatSQL("T_FBW_SCHICHT", "ID", IDx, {{"ID", ucnTabelleID}, {"NUMMER", uctTabelleNummer}, {"KURZ", uctTabelleKurz}, {"LANG", uctTabelleLang}, {"LDNR", ucnTabelleLDNR}, {"GRUPPE", uctGruppe}, {"STANDART", uccTabelleStandart}, {"UNZULASSIG", uccTabelleUnzulassig}})
+        LanviVo.C_Layout.ExecuteFormatSQL("T_FBW_SCHICHT", "ID", IDx, {{"ID", ucnTabelleID}, {"NUMMER", uctTabelleNummer}, {"KURZ", uctTabelleKurz}, {"LANG", uctTabelleLang}, {"LDNR", ucnTabelleLDNR}, {"GRUPPE", uctGruppe}, {"STANDART", uccTabelleStandart}, {"UNZULASSIG", uccTabelleUnzulassig}})
         ' ID is read back from IDx after the call instead of keeping the value passed in.
         ID = CInt(IDx)
 

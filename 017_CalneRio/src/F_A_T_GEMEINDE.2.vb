@@ -2,6 +2,7 @@ Imports LanviVo.C_Position
 Imports MidetorLocCore.C_Loc
 Imports JalviVia
 Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_GEMEINDE
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

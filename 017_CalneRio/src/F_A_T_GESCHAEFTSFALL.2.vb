@@ -48,7 +48,7 @@ Partial Public Class F_A_T_GESCHAEFTSFALL
 
 
         ' The entry fields are editable only while editing, which is the inverse of browse mode.
-        C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcKJournal)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcKJournal)
 
         Me.bbiNeu.Enabled = Not Me.bolReadOnly And pValue
         ' Negative row handles (no focus, group rows) are not data rows, so there is nothing to

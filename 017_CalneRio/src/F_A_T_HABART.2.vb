@@ -37,7 +37,7 @@ Partial Public Class F_A_T_HABART
     ''' panel enabled, only Save and Cancel active).
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative FocusedRowHandle means no data row is focused, e.g. an empty grid, so Edit
         ' and Delete stay off.

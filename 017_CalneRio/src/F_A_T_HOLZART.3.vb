@@ -197,7 +197,7 @@ Partial Public Class F_A_T_HOLZART
             FocusedID = gvHolzart.GetDataRow(gvHolzart.FocusedRowHandle).Item("ID").ToString
         End If
 
-        If Not C_Layout.RequiredCheckDX("", gcHolz) Then
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcHolz) Then
             Exit Sub
         Else
             If UniqueKurz() Then
@@ -228,7 +228,7 @@ Partial Public Class F_A_T_HOLZART
         ' This is the key for the update. When editing it is the focused row's ID. When inserting
         ' it is the ID just used for the insert.
         Dim Pid As String = FocusedID
-        C_Layout.ExecuteFormatSQL("T_HOLZART", "ID", Pid, {{"NUMMER", uctNummer},
+        LanviVo.C_Layout.ExecuteFormatSQL("T_HOLZART", "ID", Pid, {{"NUMMER", uctNummer},
                                                            {"KURZ", uctKurz},
                                                            {"LANG", uctLang},
                                                            {"LDNR", ucnLDNR},

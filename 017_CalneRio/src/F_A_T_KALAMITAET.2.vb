@@ -64,7 +64,7 @@ Partial Public Class F_A_T_KALAMITAET
     Private Sub EnableButtons(pValue As Boolean)
 
         ' The edit fields are enabled only in edit mode, the opposite of the grid.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative row handle means no data row is focused, for example on an empty grid, so
         ' Edit and Delete stay disabled.

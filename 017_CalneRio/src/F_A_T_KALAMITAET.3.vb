@@ -163,7 +163,7 @@ Partial Public Class F_A_T_KALAMITAET
 
         ' Each failed check exits with the form still in edit mode, so the user can correct the
         ' value and save again.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
 
             ' UniqueKurz and UniqueID return True when a duplicate exists, so True here means
             ' reject.
@@ -204,7 +204,7 @@ Partial Public Class F_A_T_KALAMITAET
                 ' In edit mode the key is read from the focused grid row, not from ucnID.
                 lID = CInt(Me.gvKalamitaet.GetDataRow(Me.gvKalamitaet.FocusedRowHandle)("ID").ToString)
 
-                Call C_Layout.ExecuteFormatSQL(
+                Call LanviVo.C_Layout.ExecuteFormatSQL(
                     "T_KALAMITAET", "ID", lID,
                     {
                     {"ID", ucnID},

@@ -40,7 +40,7 @@ Partial Public Class F_A_T_KAT_ADRESS
     ''' mode (only the fields, Save and Cancel active).
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcKatAdress)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcKatAdress)
         ' A record being created counts as editable without checking any grid row.
         If bbiNeu.Tag = "NEW" Then
             istBearbeitbar = True

@@ -57,7 +57,7 @@ Partial Public Class F_A_T_KLR_KOSTENART
     ''' </summary>
     Private Sub EnableButtons(ByVal Value As Boolean)
 
-        C_Layout.EnabledGroupBoxDX(Not Value, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And Value
         ' Edit and Delete also need a real data row in focus. A negative handle means no row or a

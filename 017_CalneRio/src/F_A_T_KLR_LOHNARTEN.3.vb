@@ -2,6 +2,9 @@ Imports DevExpress.XtraEditors
 Imports ObraBex
 Imports LanviVo
 Imports DorlaVex
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Comm
+Imports LanviVo.C_Layout
 
 Partial Public Class F_A_T_KLR_LOHNARTEN
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -216,7 +216,7 @@ Partial Public Class F_A_T_KLR_MITARBEIT_FUNKT
         ' Runs for both new and edited rows with the row keyed by SaveID. The insert procedure
         ' above gets neither ID_T_KLR_KOSTENTRAEGER nor KOSTENSATZ, so for a new row those values
         ' reach the table through this call.
-        C_Layout.ExecuteFormatSQL(NewIns, "ID", SaveID,
+        LanviVo.C_Layout.ExecuteFormatSQL(NewIns, "ID", SaveID,
                                   {{"ID", ucnID},
                                    {"NUMMER", ucnNummer},
                                    {"KURZ", uctKurz.Value},

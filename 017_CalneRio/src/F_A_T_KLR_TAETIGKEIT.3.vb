@@ -173,7 +173,7 @@ Partial Public Class F_A_T_KLR_TAETIGKEIT
 
         ' The ValueChanged handlers only warn about duplicates and do not block, so both
         ' uniqueness checks are repeated here before anything is written.
-        If C_Layout.RequiredCheckDX("", gcMain) = True Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = True Then
             If UniqueNummer() Then
                 C_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.Exklamation, "", "")
                 ucnNummer.Focus()

@@ -157,7 +157,7 @@ Partial Public Class F_A_T_LANDKREIS
         Dim vNewID As Integer
 
         ' Nothing is saved unless every required field in gcMain is filled.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
 
             ' The warnings raised on value change do not block input, so both checks run again
             ' here before writing; the long name is checked before the ID.
@@ -196,7 +196,7 @@ Partial Public Class F_A_T_LANDKREIS
                 'gvLandkreis Curr Datarow ID
                 vNewID = gvLandkreis.GetDataRow(gvLandkreis.FocusedRowHandle).Item("ID").ToString
 
-                C_Layout.ExecuteFormatSQL("T_LANDKREIS",
+                LanviVo.C_Layout.ExecuteFormatSQL("T_LANDKREIS",
                                           "ID",
                                           vNewID,
                                           {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz.Value}, {"LANG", uctLang},

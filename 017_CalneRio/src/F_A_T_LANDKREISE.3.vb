@@ -152,7 +152,7 @@ Partial Public Class F_A_T_LANDKREISE
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' The group box always gets the opposite of pValue, while the grid menu gets pValue
         ' itself.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
         gvMem.SetValue(pValue)
 
     End Sub

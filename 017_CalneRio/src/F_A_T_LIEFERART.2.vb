@@ -51,7 +51,7 @@ Partial Public Class F_A_T_LIEFERART
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
 
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
         ' Read-only mode disables new, edit and delete but leaves close, export and print preview
         ' available.
         bbiNeu.Enabled = Not bolReadOnly And pValue

@@ -146,7 +146,7 @@ Partial Public Class F_A_T_LIEFERART
 
         ' The checks run in this order and stop at the first failure. This leaves the form in edit
         ' mode with the offending field focused.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05")
                 uctKurz.Focus()
@@ -191,7 +191,7 @@ Partial Public Class F_A_T_LIEFERART
             Dim strSQLstandart As String
             Dim sV As String = CStr(ID)
 
-            C_Layout.ExecuteFormatSQL("T_LIEFERART", "ID", sV, {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang}, {"IST_EK", uccEinkaufArt},
+            LanviVo.C_Layout.ExecuteFormatSQL("T_LIEFERART", "ID", sV, {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang}, {"IST_EK", uccEinkaufArt},
                                       {"IST_VK", uccVerkaufArt}, {"IST_EUDR_PFLICHT", uccEudrPflicht}, {"LDNR", ucnLDNR}, {"STANDART", uccStandart},
                                       {"STANDART_VK", uccStandart_VK}, {"UNZULASSIG", uccUnzulassig}})
 

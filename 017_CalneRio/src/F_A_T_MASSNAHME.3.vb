@@ -108,7 +108,7 @@ Partial Public Class F_A_T_MASSNAHME
         ' In edit mode this is the ID of the row being changed. It stays 0 when no data row is
         ' focused, and is replaced by the new ID after an insert.
         If gvMassnahme.FocusedRowHandle >= 0 Then ID = CInt(gvMassnahme.GetDataRow(gvMassnahme.FocusedRowHandle)("ID").ToString)
-        If C_Layout.RequiredCheckDX("", gcMassnahmen) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMassnahmen) Then
             ' True means another row already uses this ID, so nothing is written.
             If UniqueID() = True Then
                 C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.IconInformation, "", "")
@@ -126,7 +126,7 @@ Partial Public Class F_A_T_MASSNAHME
                     C_Data.Table("midetor_T_MASSNAHME_INS", Pars)
                     ID = ucnID.Value
                 End If
-                C_Layout.ExecuteFormatSQL("T_MASSNAHME", "ID", ID, {
+                LanviVo.C_Layout.ExecuteFormatSQL("T_MASSNAHME", "ID", ID, {
                         {"NUMMER", uctNummer},
                         {"KURZ", uctKurz},
                         {"LANG", uctLang},

@@ -49,7 +49,7 @@ Partial Public Class F_A_T_NETTOTAGE
     ''' always gets the opposite state to the browse buttons.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Edit and delete need a focused data row whose ID is not DBNull. VB's And does not

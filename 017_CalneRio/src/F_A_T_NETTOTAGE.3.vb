@@ -143,7 +143,7 @@ Partial Public Class F_A_T_NETTOTAGE : Inherits RibbonForm
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim mRowHandle As Integer
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             ' Both uniqueness checks run before anything is written, so a rejected save leaves the
             ' table unchanged.
             If UniqueNummer() Then
@@ -166,7 +166,7 @@ Partial Public Class F_A_T_NETTOTAGE : Inherits RibbonForm
             Else
                 mRowHandle = gvNettotage.GetDataRow(gvNettotage.FocusedRowHandle).Item("ID").ToString
             End If
-            C_Layout.ExecuteFormatSQL("T_NETTOTAGE", "ID", mRowHandle,
+            LanviVo.C_Layout.ExecuteFormatSQL("T_NETTOTAGE", "ID", mRowHandle,
       {{"ID", ucnID},
        {"NUMMER", ucnNummer},
        {"KURZ", uctKurz},

@@ -13,6 +13,7 @@ Imports JalviVia.C_GridView_Layout
 Imports JalviVia.C_GridView_Menu
 Imports ObraBex.C_MessageBox
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_GEFAEHRDUNG
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -6,6 +6,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports MidetorLocCore.C_Loc
 Imports MidetorNGgen
 Imports JaldeRio
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_MASSNAHMEN
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -48,7 +49,7 @@ Partial Public Class F_A_T_OBRINO_MASSNAHMEN
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' Schalten der Buttons
 
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not isReadOnly And pValue
         ' A negative row handle means no data row has focus, so Edit and Delete stay off on an

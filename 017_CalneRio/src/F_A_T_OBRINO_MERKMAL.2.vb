@@ -10,6 +10,7 @@ Imports CalbeTra
 Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
+Imports LanviVo.C_Layout
 
 Partial Public Class F_A_T_OBRINO_MERKMAL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

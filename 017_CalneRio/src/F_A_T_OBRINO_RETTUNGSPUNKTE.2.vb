@@ -24,6 +24,8 @@ Imports JaldeRio
 Imports MidetorNGlog
 Imports MidetorNGrep.MidetorFormulare
 Imports ObneZoServices.WebService
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_RETTUNGSPUNKTE
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -19,6 +19,7 @@ Imports MidetorLocCore.C_Loc
 Imports LanreTo.C_Messages
 Imports LanreTo.C_OracleClient
 Imports JaldeRio.C_Enum
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_RINDENKENNZ
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -1,6 +1,8 @@
 Imports LanviVo
 Imports DorlaVex
 Imports JalviVia
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
 
 Partial Public Class F_A_T_STEUERART
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -140,7 +142,7 @@ Partial Public Class F_A_T_STEUERART
             ' The update is keyed by the ID stored in the focused grid row, not by the editor
             ' value.
             NewId = CInt(gvSteuer.GetDataRow(gvSteuer.FocusedRowHandle)("ID").ToString)
-            C_Layout.ExecuteFormatSQL(
+            LanviVo.C_Layout.ExecuteFormatSQL(
                      "T_STEUERART",
                      "ID",
                      NewId,

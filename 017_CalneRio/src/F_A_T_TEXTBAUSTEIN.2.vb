@@ -11,6 +11,8 @@ Imports MidetorLocCore.C_Loc
 Imports JalviVia
 Imports CalbeTra
 Imports LanviVo
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_TEXTBAUSTEIN
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -67,7 +67,7 @@ Partial Public Class F_A_T_TRANSPORTMITTEL
 
         ' The entry fields are enabled the opposite way to the browse buttons, so they can only be
         ' typed into in edit mode.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Edit and delete need a focused data row; a negative handle means no row is focused, so

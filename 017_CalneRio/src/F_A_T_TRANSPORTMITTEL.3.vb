@@ -111,7 +111,7 @@ Partial Public Class F_A_T_TRANSPORTMITTEL
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX("", Me.gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", Me.gcMain) Then
             Dim pID As Integer
 
             ' Unique Check
@@ -136,7 +136,7 @@ Partial Public Class F_A_T_TRANSPORTMITTEL
                 pID = gvKostenart.GetDataRow(gvKostenart.FocusedRowHandle).Item("ID").ToString
             End If
 
-            C_Layout.ExecuteFormatSQL("T_TRANSPORTMITTEL", "ID", pID, {{"ID", Me.ucnID},
+            LanviVo.C_Layout.ExecuteFormatSQL("T_TRANSPORTMITTEL", "ID", pID, {{"ID", Me.ucnID},
                                                                        {"NUMMER", Me.ucnNummer},
                                                                        {"KURZ", Me.uctKurz.Value},
                                                                        {"LANG", Me.uctLang},

@@ -155,7 +155,7 @@ Partial Public Class F_A_T_TableUni
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' The editor group is enabled only when pValue is False, so the buttons and the editors
         ' are always in opposite states.
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcControls)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcControls)
 
         Call gvMem.SetValue(pValue)
     End Sub

@@ -8,6 +8,8 @@ Imports CalbeTra
 Imports JalviVia
 Imports ObraBex
 Imports MidetorLocCore
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_WAEHRUNG
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -38,8 +38,8 @@ Partial Public Class F_A_T_WAREN_GR
     Private Sub EnableButtons(ByVal pValue As Boolean)
 
 
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcWEinhei)
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcWGruppe)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcWEinhei)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcWGruppe)
 
         bbiNeu.Enabled = Not bolReadonly And pValue
         Select Case xtcWaren.SelectedTabPage.Name

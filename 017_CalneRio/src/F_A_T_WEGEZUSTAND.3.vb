@@ -12,7 +12,6 @@ Partial Public Class F_A_T_WEGEZUSTAND
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
 #Region " Fields "
-    Private Property pmExport As DevExpress.XtraBars.PopupMenu
 #End Region
 #Region " Declarations "
     ''' <summary>
@@ -114,7 +113,7 @@ Partial Public Class F_A_T_WEGEZUSTAND
         ucnNummer.Focus()
     End Sub
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX("", Me.gcWege) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", Me.gcWege) Then
         Else : Exit Sub
         End If
         ' The short name is checked before the ID, and the first duplicate stops the save.
@@ -146,7 +145,7 @@ Partial Public Class F_A_T_WEGEZUSTAND
         Else
             ' The update key is the ID stored in the focused row, not the value in the ID field.
             sId = Me.gvWegeZuStand.GetDataRow(Me.gvWegeZuStand.FocusedRowHandle).Item("ID").ToString
-            C_Layout.ExecuteFormatSQL("T_WEGEZUSTAND", "ID", sId, New Object(,) {{"ID", ucnID},
+            LanviVo.C_Layout.ExecuteFormatSQL("T_WEGEZUSTAND", "ID", sId, New Object(,) {{"ID", ucnID},
                                                                                 {"NUMMER", ucnNummer},
                                                                                 {"KURZ", uctKurz},
                                                                                 {"LANG", uctLang},

@@ -163,7 +163,7 @@ Partial Public Class F_A_T_ZUSTEXTE
     End Sub
     Private Sub EnableButtons(pValue As Boolean)
         ' The detail group is editable only when the buttons are in edit mode (pValue False).
-        C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Edit and delete need a focused data row, and group or invalid rows have negative

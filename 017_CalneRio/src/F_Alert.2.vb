@@ -8,6 +8,9 @@ Imports WfpNGgen
 Imports WfpNGLCore
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
+Imports DorlaVex.C_Data
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_Alert
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

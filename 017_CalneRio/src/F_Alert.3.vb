@@ -12,7 +12,7 @@ Partial Public Class F_Alert
     Inherits RibbonForm
 
     Private Sub bbiSpeichern_ItemClick_1(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX("", grcoMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", grcoMain) Then
             ' When Global is ticked, any other alert row on the same record blocks saving. The ID
             ' <> IdAlert filter keeps an edited alert from matching itself.
             If uccGlobal.ValueChecked AndAlso
@@ -31,7 +31,7 @@ Partial Public Class F_Alert
                 ucdDatumVon.Focus()
             Else
                 ' DATUM and ID_USERS are named only when IdAlert = 0, i.e. for a new alert.
-                C_Layout.ExecuteFormatSQL("ALERT", "ID", IdAlert,
+                LanviVo.C_Layout.ExecuteFormatSQL("ALERT", "ID", IdAlert,
                                           {
                                               {IIf(IdAlert = 0, "DATUM", ""), "GETDATE()"},
                                               {IIf(IdAlert = 0, "ID_USERS", ""), C_SharedData.ID_User},

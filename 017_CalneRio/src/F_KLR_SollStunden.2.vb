@@ -68,7 +68,7 @@ Partial Public Class F_KLR_SollStunden
     ' ###########################################################################################
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' --- Grops
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcControlsKopf)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcControlsKopf)
 
         ' --- Toolbars
         bbiNeu.Enabled = Not bolReadOnly And pValue
@@ -461,7 +461,7 @@ Partial Public Class F_KLR_SollStunden
         If gvSollJahr.FocusedRowHandle < 0 Then
 
             ' --- Clear Controls
-            C_Layout.ClearGroupBoxControlsValue(gcControlsKopf)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcControlsKopf)
 
         Else
 

@@ -16,11 +16,10 @@ Imports LanreTo
 Partial Public Class F_WEB_Benutzer
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property pmExport As DevExpress.XtraBars.PopupMenu
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim ID As Integer = 0
-        If Not C_Layout.RequiredCheckDX("", gcMain) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then Exit Sub
 
         If bolUserAsEmail Then
             Dim bolOK As String
@@ -100,7 +99,7 @@ Partial Public Class F_WEB_Benutzer
                                    }
 
         'Die Update starten
-        C_Layout.ExecuteFormatSQL("WEB_USERS", sKey, sValue, arrData)
+        LanviVo.C_Layout.ExecuteFormatSQL("WEB_USERS", sKey, sValue, arrData)
         ' sValue is read back after the write, so the ID used for the password and the grid
         ' refresh comes from it.
         ID = CInt(sValue)

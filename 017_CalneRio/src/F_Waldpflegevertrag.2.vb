@@ -11,6 +11,8 @@ Imports DorlaVex
 Imports WfpLocCore
 Imports WfpNGgen.C_VertragWPV
 Imports WfpNGreportsCore
+Imports DorlaVex.C_Data
+Imports JalviVia.C_Layout
 Partial Public Class F_Waldpflegevertrag
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -237,7 +237,7 @@ Partial Public Class F_Warenkatalog
     ''' mode.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         ' Edit, copy and document changes also require that the form is not read-only. Opening a
         ' document is allowed in view mode even when the form is read-only.

@@ -32,7 +32,7 @@ Partial Public Class F_Warenkatalog
         Dim strList As String
         Dim i As Integer
 
-        If C_Layout.RequiredCheckDX("", Me.gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", Me.gcMain) Then
             ' The current record is excluded, so saving an unchanged number does not report itself
             ' as a duplicate. A new record has ID 0 and is compared against all rows.
             strSQL = "SELECT NUMMER FROM WARENKATALOG WHERE NUMMER=" & ucnNummer.Value.ToString & " AND ID <> " & IdWarenKatalog
@@ -68,7 +68,7 @@ Partial Public Class F_Warenkatalog
 
             ' IST_NETTO is 1 for net mode (index 0). In KOMMASTELLEN an empty value becomes NULL,
             ' and the leading "0" keeps CInt from getting an empty string.
-            C_Layout.ExecuteFormatSQL("WARENKATALOG", "ID", IdWarenKatalog,
+            LanviVo.C_Layout.ExecuteFormatSQL("WARENKATALOG", "ID", IdWarenKatalog,
                     {{"NUMMER", ucnNummer},
                     {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                     {"DATUM_ANDERUNG", "GETDATE()"},
@@ -133,7 +133,7 @@ Partial Public Class F_Warenkatalog
                         ' prices are saved and the gross columns are written as NULL; in gross
                         ' mode (index 1) it is the other way round. The counterpart is therefore
                         ' recomputed from the tax rate and is never persisted.
-                        C_Layout.ExecuteFormatSQL("WARENKATALOG_PREISE", "ID", abgvEinhPreise.GetRowCellValue(i, "WARENKATALOG_PREISE_ID"),
+                        LanviVo.C_Layout.ExecuteFormatSQL("WARENKATALOG_PREISE", "ID", abgvEinhPreise.GetRowCellValue(i, "WARENKATALOG_PREISE_ID"),
                               {{"PREIS_EINH_EINKAUF_NETTO", If(Me.rgNettoBrutto.SelectedIndex <> 1, abgvEinhPreise.GetRowCellValue(i, "PREIS_EINH_EINKAUF_NETTO"), DBNull.Value)},
                               {"PREIS_EINH_EINKAUF_BRUTTO", If(Me.rgNettoBrutto.SelectedIndex <> 0, abgvEinhPreise.GetRowCellValue(i, "PREIS_EINH_EINKAUF_BRUTTO"), DBNull.Value)},
                               {"PREIS_EINH_VERKAUF_NETTO", If(Me.rgNettoBrutto.SelectedIndex <> 1, abgvEinhPreise.GetRowCellValue(i, "PREIS_EINH_VERKAUF_NETTO"), DBNull.Value)},
@@ -141,7 +141,7 @@ Partial Public Class F_Warenkatalog
                     Else
                         ' A new price row is linked to the price category through the grid's ID
                         ' column and to this item through IdWarenKatalog.
-                        C_Layout.ExecuteFormatSQL("WARENKATALOG_PREISE", "ID", 0,
+                        LanviVo.C_Layout.ExecuteFormatSQL("WARENKATALOG_PREISE", "ID", 0,
                               {{"ID_T_KAT_PREISE", abgvEinhPreise.GetRowCellValue(i, "ID")},
                               {"ID_WARENKATALOG", IdWarenKatalog},
                               {"PREIS_EINH_EINKAUF_NETTO", If(Me.rgNettoBrutto.SelectedIndex <> 1, abgvEinhPreise.GetRowCellValue(i, "PREIS_EINH_EINKAUF_NETTO"), DBNull.Value)},

@@ -28,7 +28,7 @@ Partial Public Class ucAdr1
             Return 0
         End If
 
-        If Not C_Layout.RequiredCheckDX(, gcAdresse1) Then
+        If Not LanviVo.C_Layout.RequiredCheckDX(, gcAdresse1) Then
             Return 0
         End If
 

@@ -6,6 +6,8 @@ Imports Microsoft.Data.SqlClient
 Imports LanviVo
 Imports LanreTo
 Imports WfpNGgen
+Imports LanviVo.C_Comm
+Imports WfpLocCore.C_Loc
 
 ''' <summary>
 ''' Tab for the free fields of one address. It reads them through wfp_ADR_SEL and writes them to

@@ -213,7 +213,7 @@ Partial Public Class ucAdrTabEUDR
         'Werte prüfen 
         '********************************************************************************
         If Me.ValidateChildren = False Then Return 0
-        If Not C_Layout.RequiredCheckDX("", gcService) Then Return 0
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcService) Then Return 0
 
         ' An empty password field leaves Value as "", so saving with a cleared field overwrites
         ' EUDR_PASSWORT with an empty string.
@@ -221,7 +221,7 @@ Partial Public Class ucAdrTabEUDR
             Value = C_Password.PasswordEncryptSet(uctPasswort.Value, "Wfp", "Wfp_vector")
         End If
 
-        C_Layout.ExecuteFormatSQL("ADR", "ID", IdAdr,
+        LanviVo.C_Layout.ExecuteFormatSQL("ADR", "ID", IdAdr,
             {{"ID_USERS_ANDERUNG", C_SharedData.ID_User},
             {"DATUM_ANDERUNG", "GETDATE()"},
             {"EUDR_USERNAME", uctBenutzer},

@@ -40,7 +40,7 @@ Partial Public Class ucAdrTabFoerderung
 
                 Application.DoEvents()
                 If Not ValidateChildren() Then Return 0
-                If Not C_Layout.RequiredCheckDX("", gcFoerderungPlatz) Then Return 0
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcFoerderungPlatz) Then Return 0
 
                 'Must store filter and set filter empty to save all data
                 Dim Filter As String
@@ -103,7 +103,7 @@ Partial Public Class ucAdrTabFoerderung
                 ' never leaves an open transaction.
                 sqlDa.BeginTransaction()
                 'Anmerkung: ReadOnly muss für die Spalten im Layoutdesigner auf TRUE gesetzt werden
-                C_Layout.ExecuteFormatSQL("ADR_FOERDER", "ID", id_foerderung, {
+                LanviVo.C_Layout.ExecuteFormatSQL("ADR_FOERDER", "ID", id_foerderung, {
                                   {IIf(id_foerderung = 0, "ID_USERS", ""), C_SharedData.ID_User}, {IIf(id_foerderung = 0, "DATUM", ""), "GETDATE()"},
                                   {"ID_USERS_ANDERUNG", C_SharedData.ID_User}, {"DATUM_ANDERUNG", "GETDATE()"},
                                   {"ID_ADR", IdAdr},
@@ -151,7 +151,7 @@ Partial Public Class ucAdrTabFoerderung
                         If gvLeistKalkul.GetRowCellValue(ikl, "MENGE_IST") Is Nothing OrElse gvLeistKalkul.GetRowCellValue(ikl, "MENGE_IST").ToString = "" Then gvLeistKalkul.SetRowCellValue(ikl, "MENGE_IST", 0)
 
                         'Anmerkung: ReadOnly muss für die Spalten im Layoutdesigner auf TRUE gesetzt werden
-                        C_Layout.ExecuteFormatSQL("ADR_FORDER_LEISTUNGSKALKULATION", "ID", IdLeistKalkul, {
+                        LanviVo.C_Layout.ExecuteFormatSQL("ADR_FORDER_LEISTUNGSKALKULATION", "ID", IdLeistKalkul, {
                                              {"ID_ADR_FORDER", id_foerderung},
                                              {"ID_T_FOERDER_LEISTUNGEN", gvLeistKalkul.GetRowCellValue(ikl, "ID_T_FOERDER_LEISTUNGEN")},
                                              {IIf(IdLeistKalkul = 0, "ID_USERS", ""), C_SharedData.ID_User},
@@ -221,23 +221,23 @@ Partial Public Class ucAdrTabFoerderung
 
                 ' This check runs after the commit, so returning 0 here leaves the grant already
                 ' saved.
-                If Not C_Layout.RequiredCheckDX("", gcFoerderungFrei) Then Return 0
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcFoerderungFrei) Then Return 0
 
                 ' One ADR_FOERDER_FREE row per address must exist before the free fields can be
                 ' saved, because that save updates the row by ID_ADR.
                 If sqlDa.Table("SELECT TOP 1 ID  FROM ADR_FOERDER_FREE WHERE ID_ADR=0" & IdAdr).Rows.Count = 0 Then
-                    C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID", CStr(0), {{"ID_ADR", IdAdr}})
+                    LanviVo.C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID", CStr(0), {{"ID_ADR", IdAdr}})
                 End If
             Case xtpForderungFrei.Name
                 If Not ValidateChildren() Then Return 0
-                If Not C_Layout.RequiredCheckDX("", gcFoerderungFrei) Then Return 0
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcFoerderungFrei) Then Return 0
 
                 If sqlDa.Table("SELECT TOP 1 ID  FROM ADR_FOERDER_FREE WHERE ID_ADR=0" & IdAdr).Rows.Count = 0 Then
-                    C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID", CStr(0), {{"ID_ADR", IdAdr}})
+                    LanviVo.C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID", CStr(0), {{"ID_ADR", IdAdr}})
                 End If
                 ' Keyed by ID_ADR, so the free fields belong to the address and not to a single
                 ' grant.
-                C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID_ADR", IdAdr, {
+                LanviVo.C_Layout.ExecuteFormatSQL("ADR_FOERDER_FREE", "ID_ADR", IdAdr, {
                   {"FREIDATUM1", ucdFreiDatumForder1}, {"FREIDATUM2", ucdFreiDatumForder2}, {"FREIDATUM3", ucdFreiDatumForder3},
                   {"FREIDATUM4", ucdFreiDatumForder4}, {"FREIDATUM5", ucdFreiDatumForder5},
                   {"FREITEXT1", uctFreiTextForder1}, {"FREITEXT2", uctFreiTextForder2}, {"FREITEXT3", uctFreiTextForder3}, {"FREITEXT4", uctFreiTextForder4}, {"FREITEXT5", uctFreiTextForder5},

@@ -117,7 +117,7 @@ Partial Public Class ucAdrTabGemarkung
     Public Sub EnableButtons(pValue As Boolean) Implements IAdrTabControls.EnableButtons
         ' The group of controls is enabled only in edit mode, which is the opposite of the
         ' view-mode buttons.
-        C_Layout.EnabledGroupBoxDX(Not (pValue), gcGemarkungControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not (pValue), gcGemarkungControls)
 
         bbiNeu.Enabled = pValue
         bbiBearbeiten.Enabled = pValue

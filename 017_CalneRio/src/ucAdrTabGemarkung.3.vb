@@ -27,7 +27,7 @@ Partial Public Class ucAdrTabGemarkung
 
         ' Every rejected path returns Nothing, which for an Integer function is 0.
         If Not Me.ValidateChildren Then Return Nothing
-        If Not C_Layout.RequiredCheckDX("", Me.gcGemarkungControls) Then Return Nothing
+        If Not LanviVo.C_Layout.RequiredCheckDX("", Me.gcGemarkungControls) Then Return Nothing
 
         ' Prefixing "0" lets an empty field convert to 0 instead of failing. For example, ""
         ' becomes "0" and "25" becomes "025", which is 25.
@@ -77,7 +77,7 @@ Partial Public Class ucAdrTabGemarkung
         End If
 
         'Update table ADR_GEMARKUNGEN
-        C_Layout.ExecuteFormatSQL("ADR_GEMARKUNGEN", "ID", iNewID, {
+        LanviVo.C_Layout.ExecuteFormatSQL("ADR_GEMARKUNGEN", "ID", iNewID, {
                         {If(iNewID = 0, "ID_USERS", ""), C_SharedData.ID_User},
                         {If(iNewID = 0, "DATUM", ""), "GETDATE()"},
                         {"ID_USERS_ANDERUNG", C_SharedData.ID_User},

@@ -145,7 +145,7 @@ Partial Public Class ucAdrTabJournal
     ''' other.
     ''' </summary>
     Public Sub EnableButtons(ByVal pValue As Boolean) Implements IAdrTabControls.EnableButtons
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcJournals)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcJournals)
 
         bbiNeu.Enabled = pValue
         bbiBearbeiten.Enabled = pValue

@@ -146,8 +146,8 @@ Partial Public Class ucAdrTabKategorie
 
         ' The group boxes take Not Value, so the tree and checklist can only be changed while
         ' editing.
-        C_Layout.EnabledGroupBoxDX(Not Value, gcGruppe)
-        C_Layout.EnabledGroupBoxDX(Not Value, gcKategorie)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcGruppe)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcKategorie)
 
         bbiBearbeiten.Enabled = Value
         bbiSpeichern.Enabled = Not Value

@@ -110,7 +110,7 @@ Partial Public Class ucAdrTabLagerplatz
     End Function
     Public Sub EnableButtons(pValue As Boolean) Implements IAdrTabControls.EnableButtons
         ' The detail fields are editable only while the buttons are in edit state (pValue False).
-        C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcLagerplatz)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcLagerplatz)
 
         Me.bbiNeu.Enabled() = pValue
         Me.bbiBearbeiten.Enabled() = pValue

@@ -235,7 +235,7 @@ Partial Public Class ucAdrTabZugeordAdr
 
         If Me.ValidateChildren() = False Then Return 0
         intResult = 0
-        If C_Layout.RequiredCheckDX("", gcZuGeAdr) = False Then Return 0
+        If LanviVo.C_Layout.RequiredCheckDX("", gcZuGeAdr) = False Then Return 0
         ' An address cannot be linked to itself.
         If CType(Me.uchAdrZuadr.ValueID, Double) = Me.IdAdr Then
             C_MssgBox.Meldung("FE-AD-23", ucMssgBoxTyp.STOPP, "", "")
@@ -265,7 +265,7 @@ Partial Public Class ucAdrTabZugeordAdr
         Dim sTABPRIMCOL As String = "ID"
         Dim sID As String = CStr(intResult)
         Dim sFIELDS(,) As Object = {{"ID_USERS_ANDERUNG", C_SharedData.ID_User}, {"DATUM_ANDERUNG", "GETDATE()"}, {"ID_ADR", Me.uchAdrZuadr}}
-        Call C_Layout.ExecuteFormatSQL(sTAB, sTABPRIMCOL, sID, sFIELDS)
+        Call LanviVo.C_Layout.ExecuteFormatSQL(sTAB, sTABPRIMCOL, sID, sFIELDS)
         intResult = CType(sID, Integer)
 
         ' Marks the parent address as having changed sub-data; only the integer IdAdr enters the

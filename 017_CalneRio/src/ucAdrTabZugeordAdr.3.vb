@@ -7,6 +7,8 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports DevExpress.Utils.Menu
 Imports JalviVia
+Imports DorlaVex.C_Data
+Imports LanviVo.C_MssgBox
 
 Partial Public Class ucAdrTabZugeordAdr
     Inherits XtraUserControl

@@ -10,6 +10,8 @@ namespace DevExpress.XtraBars
         public string PaintStyleName { get; set; } = "";
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarManagerProperties PropertiesBar { get; } = new BarManagerProperties();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public DockingProperties PropertiesDocking { get; } = new DockingProperties();
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -14,5 +14,13 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged;
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         public object EditValue { get { return Image; } set { Image = value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
+        System.Windows.Forms.ToolTip toolTip;
+        string toolTipText = "";
+        /// <summary>The text shown when the mouse rests on the picture.</summary>
+        public string ToolTip
+        {
+            get { return toolTipText; }
+            set { toolTipText = value ?? ""; if (toolTip == null) toolTip = new System.Windows.Forms.ToolTip(); toolTip.SetToolTip(this, toolTipText); }
+        }
     }
 }

@@ -3,5 +3,7 @@ namespace DevExpress.XtraEditors
 {
     public class TimeEdit : TextEdit
     {
+        /// <summary>The edit value as a time; Now when it holds none.</summary>
+        public System.DateTime Time { get { return EditValue is System.DateTime d ? d : System.DateTime.Now; } set { EditValue = value; } }
     }
 }

@@ -20,6 +20,9 @@ namespace DevExpress.XtraGrid
     {
         /// <summary>The handle of no row (as the view returns when a search finds none).</summary>
         public const int InvalidRowHandle = int.MinValue;
+        public const int NewItemRowHandle = int.MinValue + 1;
+        /// <summary>The bar manager or ribbon that gives the grid's menus their look; kept only.</summary>
+        public object MenuManager { get; set; }
         BaseView mainView;
         object dataSource;
         int topRow;

@@ -6,6 +6,8 @@ namespace DevExpress.XtraGrid.Columns
         public bool AllowEdit { get; set; } = true;
         public bool AllowFocus { get; set; } = true;
         public bool ReadOnly { get; set; }
+        public bool ShowInCustomizationForm { get; set; } = true;
+        public bool AllowShowHide { get; set; } = true;
         public bool TabStop { get; set; } = true;
         public bool AllowMove { get; set; } = true;
         public DevExpress.Utils.DefaultBoolean AllowGroup { get; set; } = DevExpress.Utils.DefaultBoolean.Default;

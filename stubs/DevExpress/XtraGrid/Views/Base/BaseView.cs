@@ -14,6 +14,8 @@ namespace DevExpress.XtraGrid.Views.Base
 
         public GridControl GridControl { get; set; }
         public string Name { get; set; } = "";
+        public object Tag { get; set; }
+        public string ViewCaption { get; set; } = "";
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         /// <summary>Raised when the grid control is double-clicked.</summary>
         public event EventHandler DoubleClick;

@@ -63,6 +63,26 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
         public object GetRow(int rowHandle) { return IsValidRowHandle(rowHandle) ? DataList[rowHandle] : null; }
         public DataRow GetDataRow(int rowHandle) { var v = GetRow(rowHandle) as DataRowView; return v == null ? null : v.Row; }
+        public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
+        public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
+        public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }
+        public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }
+        public void SetFocusedRowCellValue(string fieldName, object value) { SetRowCellValue(FocusedRowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
+        public int TopRowIndex { get; set; }
+        public void MoveLast() { FocusedRowHandle = RowCount - 1; }
+        public bool IsNewItemRow(int rowHandle) { return rowHandle == DevExpress.XtraGrid.GridControl.NewItemRowHandle; }
+        public bool UpdateCurrentRow() { return ValidateRowData(FocusedRowHandle); }
+        /// <summary>Removes the row from the DataSource's list (a DataRowView is deleted).</summary>
+        public void DeleteRow(int rowHandle)
+        {
+            var l = DataList;
+            if (l == null || !IsValidRowHandle(rowHandle)) return;
+            if (l[rowHandle] is DataRowView v) v.Delete(); else l.RemoveAt(rowHandle);
+            if (GridControl != null) GridControl.RefreshData();
+        }
+        readonly System.Collections.Generic.Dictionary<GridColumn, string> columnErrors = new System.Collections.Generic.Dictionary<GridColumn, string>();
+        public void SetColumnError(GridColumn column, string errorText) { if (column == null) return; if (string.IsNullOrEmpty(errorText)) columnErrors.Remove(column); else columnErrors[column] = errorText; }
+        public string GetColumnError(GridColumn column) { return column != null && columnErrors.TryGetValue(column, out var e) ? e : ""; }
         public object GetRowCellValue(int rowHandle, GridColumn column) { return column == null ? null : GetRowCellValue(rowHandle, column.FieldName); }
         public object GetRowCellValue(int rowHandle, string fieldName)
         {

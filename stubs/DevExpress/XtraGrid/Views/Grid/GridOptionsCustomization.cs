@@ -4,6 +4,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     public class GridOptionsCustomization
     {
         public bool AllowSort { get; set; } = true;
+        public bool CustomizationFormSearchBoxVisible { get; set; }
         public bool AllowFilter { get; set; } = true;
         public bool AllowGroup { get; set; } = true;
         public bool AllowColumnMoving { get; set; } = true;

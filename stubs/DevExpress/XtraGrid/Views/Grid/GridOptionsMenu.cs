@@ -6,5 +6,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool EnableColumnMenu { get; set; } = true;
         public bool EnableFooterMenu { get; set; } = true;
         public bool EnableGroupPanelMenu { get; set; } = true;
+        public bool ShowFooterItem { get; set; }
+        public bool ShowGroupSummaryEditorItem { get; set; }
     }
 }

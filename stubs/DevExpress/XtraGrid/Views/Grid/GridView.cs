@@ -20,6 +20,7 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
+        public GridOptionsNavigation OptionsNavigation { get; } = new GridOptionsNavigation();
         public GridOptionsCustomization OptionsCustomization { get; } = new GridOptionsCustomization();
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
@@ -78,6 +79,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
+        public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
         internal GridViewMenu RaiseColumnMenu(GridColumn column)
