@@ -50,6 +50,20 @@ Public Class C_Position
         Return LoadFormDX(MeForm, MeForm.Name, gc)
     End Function
 
+    ' Callers that pass one GridControl instead of a list.
+    Public Shared Function LoadFormDX(ByVal MeForm As XtraForm, ByVal gc As GridControl) As Boolean
+        Return LoadFormDX(MeForm, MeForm.Name, {gc})
+    End Function
+    Public Shared Function LoadFormDX(ByVal NameOfParent As String, ByVal gc As GridControl) As Boolean
+        Return LoadFormDX(NameOfParent, {gc})
+    End Function
+    Public Shared Sub SaveFormDX(ByVal MeForm As XtraForm, ByVal gc As GridControl)
+        SaveFormDX(MeForm, MeForm.Name, {gc})
+    End Sub
+    Public Shared Sub SaveFormDX(ByVal NameOfParent As String, ByVal gc As GridControl)
+        SaveFormDX(NameOfParent, {gc})
+    End Sub
+
     ''' <summary>
     ''' Loading Position Grids in Form using DevExpress
     ''' </summary>

@@ -28,9 +28,45 @@ Public Enum ucMssgBoxTyp
     YesNo = Sicher
     WarnungF5F8 = Sicher
     ''' <summary>
-    ''' Names the callers of 016_CylaRa pass: an info box and a warning about a failure (an error box).
+    ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
     ''' </summary>
-    Information = Info
-    Achtung = Fehler
+    Kritisch = Fehler
+    ErrOk = Fehler
     Err = Fehler
+    Abbruch = Fehler
+    ShowExcl = Fehler
+    Exclamation = Fehler
+    Warnung = Fehler
+    OK = Info
+    ok_ = Info
+    Information = Info
+    JaNein = Sicher
+    Frage = Sicher
+    Abfrage = Sicher
+    [Error] = Fehler
+    Achtung = Fehler
+    MB_Stop = Fehler
+    OK_Error = Fehler
+    ucmssgboxERROR = Fehler
+    PromoteError = Fehler
+    STOPP = Fehler
+    [Stop] = Fehler
+    StopNull = Fehler
+    IconError = Fehler
+    omtFehler = Fehler
+    mError = Fehler
+    Warning = Fehler
+    Exklamation = Fehler
+    uMssgExclamation = Fehler
+    Hinweis = Info
+    Hinweiss = Info
+    Hint = Info
+    mInfo = Info
+    InfoReadOnly = Info
+    Question = Sicher
+    Question_YesNo = Sicher
+    Ja_Nein = Sicher
+    bbsJaNein = Sicher
+    MsgboxYesNo = Sicher
+    [ReadOnly] = Info
 End Enum

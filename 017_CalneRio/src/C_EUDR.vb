@@ -62,7 +62,7 @@ Public Class C_EUDR
             pIdKopfByRef = C_Data.Table("wfp_EUDR_KOPF_INS", C_Data.ParBindInt32("pID_ACL", C_SharedData.ID_ACL), C_Data.ParBindInt32("pID_USERS", C_SharedData.ID_User)).Rows(0)(0)
 
             ' The operator type is written after the insert, so the head row must already exist.
-            C_Layout.ExecuteFormatSQL("EUDR_KOPF", "ID", pIdKopfByRef, New Object(,) {{"ID_T_OPERATOR_TYPE", GetOperatorTypeId(idAdr, esAdr)}})
+            LanviVo.C_Layout.ExecuteFormatSQL("EUDR_KOPF", "ID", pIdKopfByRef, New Object(,) {{"ID_T_OPERATOR_TYPE", GetOperatorTypeId(idAdr, esAdr)}})
 
             If esAdr Then
                 RelationEUDR_Set(idAdr, "ADR", pIdKopfByRef)
@@ -80,7 +80,7 @@ Public Class C_EUDR
         If pModul = "ADR" Then
             ' Only address-based heads get an operator type here. Other modules keep whatever the
             ' insert procedure sets.
-            C_Layout.ExecuteFormatSQL("EUDR_KOPF", "ID", ret, New Object(,) {{"ID_T_OPERATOR_TYPE", GetOperatorTypeId(pIdModul, False)}})
+            LanviVo.C_Layout.ExecuteFormatSQL("EUDR_KOPF", "ID", ret, New Object(,) {{"ID_T_OPERATOR_TYPE", GetOperatorTypeId(pIdModul, False)}})
         End If
 
         prefillOnNew(ret, pModul, pIdModul)

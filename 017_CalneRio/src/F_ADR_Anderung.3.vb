@@ -93,18 +93,18 @@ Partial Public Class F_ADR_Anderung
     End Function
 
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(True, gcAdresse1)
-        C_Layout.EnabledGroupBoxDX(True, gcAdresse2)
-        C_Layout.EnabledGroupBoxDX(True, gcAdresse3)
-        C_Layout.EnabledGroupBoxDX(True, gcGruppe)
-        C_Layout.EnabledGroupBoxDX(True, gcKategorie)
-        C_Layout.EnabledGroupBoxDX(True, gcWaldb)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcAdresse1)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcAdresse2)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcAdresse3)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcGruppe)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcKategorie)
+        JalviVia.C_Layout.EnabledGroupBoxDX(True, gcWaldb)
 
         ' These group boxes are enabled only in edit mode (pValue False), while the address,
         ' group, category and Waldb boxes stay enabled in both states.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcZerti)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcBeitrages)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcGebuhr)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcZerti)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcBeitrages)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcGebuhr)
 
         ' New is offered only on the certificate or contribution tab, and only while that tab's
         ' type helper is not locked.

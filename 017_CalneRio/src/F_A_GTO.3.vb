@@ -162,8 +162,8 @@ Partial Public Class F_A_GTO
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' The field groups can only be edited in edit mode, which is why Not pValue is passed.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcJournals)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcJournals)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue And xtcGTO.SelectedTabPage.Name = xtpJournal.Name
         ' And binds tighter than Or, so this reads as header tab Or (journal tab with a focused

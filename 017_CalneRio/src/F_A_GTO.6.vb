@@ -55,7 +55,7 @@ Partial Public Class F_A_GTO
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Select Case xtcGTO.SelectedTabPage.Name
             Case xtpKopf.Name
-                If C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
                 Dim strSql As String = ""
                 Dim alValue As New ArrayList
                 For Each ctr As Control In xsc.Controls
@@ -102,7 +102,7 @@ Partial Public Class F_A_GTO
                 End If
                 EnableButtons(True)
             Case xtpJournal.Name
-                If C_Layout.RequiredCheckDX("", gcJournals) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcJournals) = False Then Exit Sub
                 Dim intIdJournal As Integer
                 If bbiNeu.Tag = "NEW" Then
                     intIdJournal = ID_Journal

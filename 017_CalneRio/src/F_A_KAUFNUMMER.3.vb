@@ -172,7 +172,7 @@ Partial Public Class F_A_KAUFNUMMER
         Dim iID As Integer
         Dim SQLPara As SqlParameter()
 
-        If C_Layout.RequiredCheckDX("", gcKaufNr) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcKaufNr) Then
             If Me.bbiNeu.Tag = "NEW" Then
                 ' The insert writes only the key fields and returns the new ID in the first
                 ' column. All other fields are written by ExecuteFormatSQL below, which is the
@@ -189,7 +189,7 @@ Partial Public Class F_A_KAUFNUMMER
                 iID = Me.gvKaufNummer.GetDataRow(Me.gvKaufNummer.FocusedRowHandle)("ID").ToString
             End If
 
-            C_Layout.ExecuteFormatSQL("KAUFNR", "ID", iID, {{"NR_WERK", Me.uctNrWerk},
+            LanviVo.C_Layout.ExecuteFormatSQL("KAUFNR", "ID", iID, {{"NR_WERK", Me.uctNrWerk},
                                                             {"NR_INTERN", Me.uctNrIntern},
                                                             {"ID_ADR_KUNDE", Me.uchAdrKunde},
                                                             {"ID_ACL_ORG", Me.uchACLOrg},

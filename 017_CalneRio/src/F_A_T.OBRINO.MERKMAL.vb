@@ -2,6 +2,9 @@ Imports ObraBex
 Imports LanviVo
 Imports JalviVia
 Imports MidetorLocCore
+Imports JalviVia.C_Layout
+Imports LanviVo.C_Comm
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_MERKMAL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

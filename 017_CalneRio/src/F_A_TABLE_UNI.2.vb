@@ -6,6 +6,7 @@ Imports MidetorLocCore
 Imports DevExpress.XtraEditors
 Imports MidetorCommGcCore
 Imports ObraBex
+Imports WfpLocCore.C_Loc
 
 
 Partial Public Class F_A_TABLE_UNI

@@ -54,7 +54,7 @@ Partial Public Class F_A_TSP_RINDENABZUG
     ''' Schaltflächen aktivieren oder deaktivieren
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        Call C_Layout.EnabledGroupBoxDX(pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(pValue, gcMain)
 
         ' The calculation type can only be switched in view mode. It stays locked while rows are
         ' edited.

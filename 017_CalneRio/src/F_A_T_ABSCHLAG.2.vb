@@ -58,9 +58,9 @@ Partial Public Class F_A_T_ABSCHLAG
     ''' while editing.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcBetriebswirtschaft)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcKonten)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcBetriebswirtschaft)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcKonten)
 
         ' The selection button is enabled only while editing an existing record (not one marked
         ' "NEW") whose deduction type has IST_SELEKTION set.

@@ -8,6 +8,9 @@ Imports LanviVo
 
 Imports DorlaVex
 Imports WfpLocCore
+Imports DorlaVex.C_Data
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_ACL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -131,7 +131,7 @@ Partial Public Class F_A_T_AUFTRAGSART
 
         ' Every failed check exits with the buttons still in edit state. FormClosing relies on
         ' this, because bbiSpeichern stays enabled when a save fails.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Fehler, "", "")
                 uctKurz.Focus()
@@ -158,7 +158,7 @@ Partial Public Class F_A_T_AUFTRAGSART
             wID = gvMonat.GetDataRow(gvMonat.FocusedRowHandle)("ID").ToString
         End If
 
-        C_Layout.ExecuteFormatSQL("T_AUFTRAGSART", "ID", wID,
+        LanviVo.C_Layout.ExecuteFormatSQL("T_AUFTRAGSART", "ID", wID,
                                       {{"ID", ucnID}, {"NUMMER", ucnNummer},
                                        {"KURZ", uctKurz}, {"LANG", uctLang},
                                        {"LDNR", ucnLDNR}, {"STANDART", uccStandart},

@@ -6,6 +6,8 @@ Imports JalviVia
 Imports LanviVo
 Imports ObraBex
 Imports MidetorLocCore.C_Loc
+Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_BEITRAGTYP
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

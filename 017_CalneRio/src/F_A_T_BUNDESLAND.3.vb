@@ -3,6 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports LanviVo
 Imports JalviVia
 Imports DorlaVex
+Imports LanviVo.C_Layout
 
 Partial Public Class F_A_T_BUNDESLAND
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

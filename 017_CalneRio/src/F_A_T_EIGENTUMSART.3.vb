@@ -1,6 +1,7 @@
 Imports LanviVo
 Imports DorlaVex
 Imports JalviVia
+Imports LanviVo.C_Layout
 
 Partial Public Class F_A_T_EIGENTUMSART
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -163,7 +164,7 @@ Partial Public Class F_A_T_EIGENTUMSART
                             {"LDNR", ucnLDNR},
                             {"STANDART", uccStandart},
                             {"UNZULASSIG", uccUnzulassig}}
-            C_Layout.ExecuteFormatSQL(pTab, pWhereFeld, pWhereWert, pData)
+            LanviVo.C_Layout.ExecuteFormatSQL(pTab, pWhereFeld, pWhereWert, pData)
             intLoadID = CInt(pWhereWert)
 
             ' Clears the default flag on every other row, so the saved row is the only default.

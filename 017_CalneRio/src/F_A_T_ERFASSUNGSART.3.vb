@@ -159,7 +159,7 @@ Partial Public Class F_A_T_ERFASSUNGSART
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX(String.Empty, gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX(String.Empty, gcMain) Then
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Hinweis, "", "")
                 Me.uctKurz.Focus()
@@ -194,7 +194,7 @@ Partial Public Class F_A_T_ERFASSUNGSART
                 StrId = gvErfassungsart.GetDataRow(gvErfassungsart.FocusedRowHandle).Item("ID").ToString
             End If
 
-            C_Layout.ExecuteFormatSQL("T_ERFASSUNGSART", "ID", StrId,
+            LanviVo.C_Layout.ExecuteFormatSQL("T_ERFASSUNGSART", "ID", StrId,
                              New Object(,) {
                              {"ID", Me.ucnID},
                              {"NUMMER", Me.ucnNummer},

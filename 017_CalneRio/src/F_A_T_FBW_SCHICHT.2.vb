@@ -51,7 +51,7 @@ Partial Public Class F_A_T_FBW_SCHICHT
     ''' editing, and close, export and preview only while browsing.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         ' Read-only mode blocks new, edit and delete whatever the mode.
         bbiNeu.Enabled = Not isReadOnly And pValue

@@ -14,6 +14,7 @@ Imports CalbeTra.C_FLCommField
 Imports JalviVia.I_GridView_Action
 Imports LanviVo.C_Position
 Imports GalleZa.D_GeoCore
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_FOERDER_MASSNAHME
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

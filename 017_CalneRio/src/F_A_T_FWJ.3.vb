@@ -9,7 +9,6 @@ Imports JalviVia.C_PrintXtra
 Partial Public Class F_A_T_FWJ
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property pmExport As DevExpress.XtraBars.PopupMenu
 
     Private Sub RefreshGrid(pSelID As Integer)
 
@@ -201,7 +200,7 @@ Partial Public Class F_A_T_FWJ
                        {"STANDART", uccStandart},
                        {"UNZULASSIG", uccUnzulassig}}
 
-        C_Layout.ExecuteFormatSQL(aTable, aID, aSelID, aFelder)
+        LanviVo.C_Layout.ExecuteFormatSQL(aTable, aID, aSelID, aFelder)
         ' pSelID takes whatever aSelID holds after ExecuteFormatSQL, and the grid refocuses that
         ' row.
         pSelID = CInt(aSelID)

@@ -12,7 +12,6 @@ Imports DorlaVex
 Partial Public Class F_A_T_GEMEINDE
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property pmExport As DevExpress.XtraBars.PopupMenu
 
     Private Sub ValueData()
         Dim strsql As String
@@ -156,7 +155,7 @@ Partial Public Class F_A_T_GEMEINDE
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         ' Checks run in this order: required fields, then number plus long name, then ID. Any
         ' failure returns with Save still enabled, so edit mode stays on.
-        If C_Layout.RequiredCheckDX(, gcMain) = False Then Return
+        If LanviVo.C_Layout.RequiredCheckDX(, gcMain) = False Then Return
         If UniqueNrLang() = True Then
             C_MssgBox.Meldung("FE-GL-83")
             uctLang.Focus() : Return
@@ -191,7 +190,7 @@ Partial Public Class F_A_T_GEMEINDE
             r = gvGemeinde.GetDataRow(gvGemeinde.FocusedRowHandle)
             ' The WHERE key is the row's stored ID, not the editor value.
             wID = r("ID").ToString
-            C_Layout.ExecuteFormatSQL("T_GEMEINDE", "ID", wID, New Object(,) {
+            LanviVo.C_Layout.ExecuteFormatSQL("T_GEMEINDE", "ID", wID, New Object(,) {
                         {"ID", ucnID},
                         {"NUMMER", ucnNummer},
                         {"KURZ", uctKurz.Value},

@@ -129,7 +129,7 @@ Partial Public Class F_A_T_GESCHAEFTSFALL
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If C_Layout.RequiredCheckDX("", gcKJournal) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcKJournal) Then
             ' UniqueKurz and UniqueID return True when a conflicting row exists, so True here
             ' blocks the save.
             If UniqueKurz() Then
@@ -171,7 +171,7 @@ Partial Public Class F_A_T_GESCHAEFTSFALL
                 ' column is then written from ucnID through the mapping below.
                 LastID = CInt(gvGeschaeftsfall.GetDataRow(gvGeschaeftsfall.FocusedRowHandle).Item("ID").ToString)
 
-                C_Layout.ExecuteFormatSQL("T_GESCHAEFTSFALL", "ID",
+                LanviVo.C_Layout.ExecuteFormatSQL("T_GESCHAEFTSFALL", "ID",
                                                 LastID, New Object(,) {{"ID", ucnID},
                                                                              {"NUMMER", ucnNummer},
                                                                              {"KURZ", uctKurz},

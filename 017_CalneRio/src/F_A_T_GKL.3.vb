@@ -164,7 +164,7 @@ Partial Public Class F_A_T_GKL
 
         ' If the required check fails nothing is saved and edit mode stays on. FormClosing relies
         ' on that to cancel the close.
-        If C_Layout.RequiredCheckDX("", gcMain) = True Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = True Then
             ' mit Required Check
             ' auf neue Key kontrollieren
             If Me.UniqueKurz Then
@@ -212,7 +212,7 @@ Partial Public Class F_A_T_GKL
             ' Runs for both insert and update with key argId, so after an insert argId must
             ' already hold the new ID. This is the only call that passes the three group links, so
             ' the insert must come first.
-            Call C_Layout.ExecuteFormatSQL("T_GKL",
+            Call LanviVo.C_Layout.ExecuteFormatSQL("T_GKL",
                                                "ID",
                                                argId,
                                                New Object(,) {

@@ -91,7 +91,7 @@ Partial Public Class F_A_T_GMAP
     ''' editing.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Edit and delete need a focused data row; negative handles mean no such row.

@@ -135,7 +135,7 @@ Partial Public Class F_A_T_GMAP
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim CurID As Integer = 0
 
-        If C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
 
         If UniqueValue() Then
             C_MssgBox.Meldung("FE-SD-01{" & uchMapProvider.ValueCaption & "}", ucMssgBoxTyp.OKabbruch, "", "")
@@ -150,7 +150,7 @@ Partial Public Class F_A_T_GMAP
 
         ' IS_LAYER is 1 for the types LAYER and LAYER_WMTS and 0 otherwise. IS_CUSTOM is always 1,
         ' which keeps the entry in this window's list.
-        C_Layout.ExecuteFormatSQL("T_GMAP_PROVIDER", "ID", CurID, New Object(8, 1) {
+        LanviVo.C_Layout.ExecuteFormatSQL("T_GMAP_PROVIDER", "ID", CurID, New Object(8, 1) {
             {"KURZ", uchMapProvider.Value},
             {"LANG", uctName},
             {"SERVER_URL", ucrServerUrl},

@@ -10,7 +10,6 @@ Imports DorlaVex
 Partial Public Class F_A_T_HABART
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property pmExport As DevExpress.XtraBars.PopupMenu
 
 #Region "Grid"
     ''' <summary>
@@ -131,7 +130,7 @@ Partial Public Class F_A_T_HABART
     '''     H-GBA-DL-002a - Update mit Historisierung - Anwendung für Tabellen mit größere Anforderungen an Update-Transparenz und -Nachvollziehbarkeit (3-System)
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim ID As Integer   'ID zur Grid aktualisierung
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             ' Kurz is checked before the ID, so only the first failing check shows a message.
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Critical, "", "")
@@ -161,7 +160,7 @@ Partial Public Class F_A_T_HABART
                 ID = gvHabart.GetDataRow(gvHabart.FocusedRowHandle)("ID").ToString
             End If
             'Uptade
-            C_Layout.ExecuteFormatSQL("T_HABART", "ID", ID, _
+            LanviVo.C_Layout.ExecuteFormatSQL("T_HABART", "ID", ID, _
                                       {{"ID", ucnID},
                                       {"NUMMER", ucnNummer},
                                       {"KURZ", uctKurz.Value},

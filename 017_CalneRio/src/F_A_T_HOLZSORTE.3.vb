@@ -3,6 +3,7 @@ Imports DorlaVex
 Imports JalviVia
 Imports DevExpress.XtraBars.Ribbon
 Imports LanreTo
+Imports DorlaVex.C_Data
 
 Partial Public Class F_A_T_HOLZSORTE
     Inherits RibbonForm

@@ -481,7 +481,7 @@ Partial Public Class F_A_T_KAT_ADRESS
         EnableButtons(False)
 
         bbiNeu.Tag = "NEW"
-        C_Layout.ClearGroupBoxControlsValue(gcKatAdress)
+        JalviVia.C_Layout.ClearGroupBoxControlsValue(gcKatAdress)
 
         ' Proposes MAX(ID)+1, or 1 on an empty table. For example, a highest ID of 41 gives 42.
         ' The value is read when New is clicked.

@@ -169,7 +169,7 @@ Partial Public Class F_A_T_KAT_JOURNAL
 
         '1. Plausichecks
         '------------------------------------------------------------------------------------
-        If C_Layout.RequiredCheckDX("", gcKJournal) Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcKJournal) Then Exit Sub
 
         If UniqueKurz() Then
             C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.OK, "", "")
@@ -225,7 +225,7 @@ Partial Public Class F_A_T_KAT_JOURNAL
                                     {"STANDART", Me.uccStandart},
                                     {"UNZULASSIG", Me.uccUnzulassig},
                                     {"IST_TELEFON", Me.uccIstTelefon}}
-            C_Layout.ExecuteFormatSQL("T_KAT_JOURNAL", "ID", pIDRow, pValueCtr)
+            LanviVo.C_Layout.ExecuteFormatSQL("T_KAT_JOURNAL", "ID", pIDRow, pValueCtr)
             SelID = pIDRow
 
         End If

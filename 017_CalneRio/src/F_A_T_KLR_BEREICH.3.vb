@@ -111,7 +111,7 @@ Partial Public Class F_A_T_KLR_BEREICH
     Private Sub bbiBearbeiten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
         uchKLRTable.ValueCheck()
         'Kontrola Povinnych udajov
-        If C_Layout.RequiredCheckDX(, gcKLRTabelle) Then
+        If LanviVo.C_Layout.RequiredCheckDX(, gcKLRTabelle) Then
             EnableButtons(False)
             bbiNeu.Tag = ""
             ucnNummer.Focus()
@@ -122,7 +122,7 @@ Partial Public Class F_A_T_KLR_BEREICH
 #Region ".. Speichern .."
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         'Kontrola Povinnych udajov
-        If C_Layout.RequiredCheckDX(, gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX(, gcMain) Then
         Else
             Exit Sub
         End If
@@ -163,7 +163,7 @@ Partial Public Class F_A_T_KLR_BEREICH
                                         {"LDNR", ucnLDNR},
                                         {"STANDART", uccStandart},
                                         {"UNZULASSIG", uccUnzulassig}}
-            C_Layout.ExecuteFormatSQL("T_KLR_BEREICH", "ID", sID, Spalten)
+            LanviVo.C_Layout.ExecuteFormatSQL("T_KLR_BEREICH", "ID", sID, Spalten)
 
             'Ulozime udaje v databaze
             If uccStandart.ValueChecked Then

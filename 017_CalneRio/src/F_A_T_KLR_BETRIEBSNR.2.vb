@@ -4,6 +4,8 @@ Imports WfpLocCore
 Imports JalviVia
 Imports GalleZa
 Imports DevExpress.XtraGrid.Views.Grid
+Imports JalviVia.C_Layout
+Imports LanviVo.C_Comm
 Partial Public Class F_A_T_KLR_BETRIEBSNR
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -7,6 +7,7 @@ Imports JalviVia.C_Layout
 Imports MidetorLocCore.C_Loc
 Imports ObraBex.ucDataObject
 Imports ObraBex.ucDataGrid
+Imports WfpLocCore.C_Loc
 Partial Public Class F_A_T_KLR_GRUPPE
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

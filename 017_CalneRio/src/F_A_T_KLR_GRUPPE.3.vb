@@ -125,7 +125,7 @@ Partial Public Class F_A_T_KLR_GRUPPE
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim intID As Integer
 
-        If C_Layout.RequiredCheckDX("", gcMain) = False Then Return
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Return
         ' The number is checked before the ID. Both return before EnableButtons(True), so Save
         ' stays enabled on failure.
         If UniqueNummer() = True Then
@@ -156,7 +156,7 @@ Partial Public Class F_A_T_KLR_GRUPPE
         Else
             ' The update is keyed by the ID stored in the focused row, not by the editor value.
             intID = gvGruppe.GetDataRow(gvGruppe.FocusedRowHandle).Item("ID").ToString
-            C_Layout.ExecuteFormatSQL("T_KLR_GRUPPE", "ID", intID,
+            LanviVo.C_Layout.ExecuteFormatSQL("T_KLR_GRUPPE", "ID", intID,
                                          {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz.Value}, {"LANG", uctLang},
                                          {"ID_T_KLR_BEREICH", uchBereich}, {"LDNR", ucnLDNR}, {"STANDART", uccStandart}, {"UNZULASSIG", uccUnzulassig}})
             ' Setzt bei allen anderen Gruppen den Standart auf 0

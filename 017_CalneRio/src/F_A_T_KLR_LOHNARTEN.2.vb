@@ -15,6 +15,7 @@ Imports DevExpress.XtraBars
 Imports LanviVo
 Imports JalviVia
 Imports ObraBex
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_KLR_LOHNARTEN
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -5,6 +5,8 @@ Imports ObraBex
 Imports JalviVia
 Imports LanviVo
 Imports WfpLocCore
+Imports LanviVo.C_Comm
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_KLR_TAETIGKEIT
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -42,7 +42,7 @@ Partial Public Class F_A_T_KONTO
     ''' mode alone.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcKontos)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcKontos)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         bbiBearbeiten.Enabled = Not bolReadOnly And pValue And gvKonto.FocusedRowHandle >= 0

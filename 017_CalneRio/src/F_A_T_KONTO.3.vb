@@ -1,6 +1,8 @@
 Imports LanviVo
 Imports DorlaVex
 Imports JalviVia
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
 Partial Public Class F_A_T_KONTO
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -46,7 +46,7 @@ Partial Public Class F_A_T_LANDKREISE
     ''' covers only the controls inside gcControls.
     ''' </summary>
     Private Function OnValid() As Boolean
-        viewModel.IsValid = C_Layout.RequiredCheckDX("", gcControls)
+        viewModel.IsValid = LanviVo.C_Layout.RequiredCheckDX("", gcControls)
 
         If viewModel.IsValid = False Then Return False
 

@@ -10,6 +10,7 @@ Imports JalviVia.C_Layout
 Imports JalviVia.C_GridView_Menu
 Imports MidetorNGgen.C_MassnahmeFct
 Imports JaldeRio.C_Common
+Imports WfpLocCore.C_Loc
 
 
 Partial Public Class F_A_T_MASSNAHME

@@ -43,7 +43,7 @@ Partial Public Class F_A_T_MONAT
     ''' enabled only in edit mode.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = ((Not bolReadOnly) And (pValue))
         ' A negative handle means no data row is focused. A row whose ID is DBNull cannot be

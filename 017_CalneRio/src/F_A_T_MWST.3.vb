@@ -129,7 +129,7 @@ Partial Public Class F_A_T_MWST
 	Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 		Dim iIDMwst As Integer
 		If gvMwst.FocusedRowHandle >= 0 Then iIDMwst = gvMwst.GetDataRow(gvMwst.FocusedRowHandle).Item("ID").ToString()
-		If C_Layout.RequiredCheckDX("", gcMain) Then
+		If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
 			If UniqueID() Then
 				C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.StopNull, "", "")
 				ucnID.Focus()
@@ -160,7 +160,7 @@ Partial Public Class F_A_T_MWST
 				iIDMwst = ucnID.Value
 			End If
 
-			C_Layout.ExecuteFormatSQL("T_MWST", "ID", iIDMwst, {{"ID", ucnID},
+			LanviVo.C_Layout.ExecuteFormatSQL("T_MWST", "ID", iIDMwst, {{"ID", ucnID},
 																{"NUMMER", uctNummer},
 																{"KURZ", uctKurz},
 																{"LANG", uctLang},

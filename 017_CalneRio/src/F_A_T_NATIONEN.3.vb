@@ -155,7 +155,7 @@ Partial Public Class F_A_T_NATIONEN
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
 
             If UniqueKurz() Then
 
@@ -200,7 +200,7 @@ Partial Public Class F_A_T_NATIONEN
                     tmp_NewID = CInt(gvNationen.GetDataRow(gvNationen.FocusedRowHandle)("ID").ToString)
 
                     ''EXECUTE SQL 
-                    C_Layout.ExecuteFormatSQL("T_NATIONEN",
+                    LanviVo.C_Layout.ExecuteFormatSQL("T_NATIONEN",
                                      "ID",
                                      tmp_NewID,
                         New Object(,) {{"ID", ucnId},

@@ -6,6 +6,7 @@ Imports LanviVo.C_Layout
 Imports JalviVia.C_PrintXtra
 Imports LanviVo
 Imports DorlaVex
+Imports LanviVo.C_MssgBox
 
 Partial Public Class F_A_T_OBRINO_AA_DIENSTLEISTUNGSART
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

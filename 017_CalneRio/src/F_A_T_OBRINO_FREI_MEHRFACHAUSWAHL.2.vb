@@ -14,6 +14,7 @@ Imports ValvaLia.C_FormAction
 Imports ValvaLia.C_FormFields
 Imports ObraBex.C_FormControls
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_FREI_MEHRFACHAUSWAHL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -58,7 +58,7 @@ Partial Public Class F_A_T_OBRINO_SCHAEDLING
     Private Sub EnableButtons(ByVal pValue As Boolean)
 
         ' Receives Not pValue, so the edit fields are switched opposite to the list buttons.
-        Call C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        Call JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         bbiBearbeiten.Enabled = Not bolReadOnly And pValue And gvData.FocusedRowHandle >= 0

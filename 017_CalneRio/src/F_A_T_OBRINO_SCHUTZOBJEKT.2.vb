@@ -4,6 +4,7 @@ Imports ObraBex.C_uc
 Imports MidetorLocCore.C_Loc
 Imports LanviVo.C_Position
 Imports JalviVia.C_Layout
+Imports WfpLocCore.C_Loc
 
 
 ''' <summary>

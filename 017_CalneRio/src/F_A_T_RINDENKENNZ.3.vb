@@ -145,7 +145,7 @@ Partial Public Class F_A_T_RINDENKENNZ
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         ' Checks run in this order: required fields, then KURZ, then ID. Any failure exits with
         ' the buttons still in edit state, so the user can correct and save again.
-        If C_Layout.RequiredCheckDX("", gcMain) <> True Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) <> True Then Exit Sub
         If UniqueKurz() Then
             C_MssgBox.Meldung("FE-GL-05")
             uctKurz.Focus()
@@ -186,7 +186,7 @@ Partial Public Class F_A_T_RINDENKENNZ
             lnGridIndex = Row("ID").ToString
             Dim lcKey As String = CStr(lnGridIndex)
 
-            C_Layout.ExecuteFormatSQL("T_RINDENKENNZ", "ID", lcKey,
+            LanviVo.C_Layout.ExecuteFormatSQL("T_RINDENKENNZ", "ID", lcKey,
                                       {{"ID", ucnID},
                                        {"NUMMER", ucnNummer},
                                        {"KURZ", uctKurz.Value},

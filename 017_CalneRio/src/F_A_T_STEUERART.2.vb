@@ -68,7 +68,7 @@ Partial Public Class F_A_T_STEUERART
     ''' <remarks></remarks>
     Private Sub EnableButtons(pValue As Boolean)
         'Panel Aktionen
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcSteuerart)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcSteuerart)
         'Aktionen
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative FocusedRowHandle means no data row is focused, for example when the grid is

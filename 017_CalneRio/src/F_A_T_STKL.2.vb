@@ -7,6 +7,7 @@ Imports JalviVia
 Imports ValvaLia
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraEditors
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_STKL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -41,7 +42,7 @@ Partial Public Class F_A_T_STKL
     ''' while editing.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
         ' In read-only mode New, Edit and Delete stay disabled even in browse mode.
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative FocusedRowHandle means no data row is focused, for example on an empty grid,

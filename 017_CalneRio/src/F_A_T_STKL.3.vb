@@ -6,6 +6,7 @@ Imports ObraBex
 Imports DorlaVex
 Imports JalviVia
 Imports DevExpress.XtraGrid.Columns
+Imports DorlaVex.C_Data
 
 Partial Public Class F_A_T_STKL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -222,7 +223,7 @@ Partial Public Class F_A_T_STKL
     Private Sub bbiSpeichern_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 
         ' If a required field is empty, nothing is written and the form stays in edit mode.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Warnung, "", "")
                 uctKurz.Focus()
@@ -264,7 +265,7 @@ Partial Public Class F_A_T_STKL
                 Dim drRow As DataRow = gvSTKL.GetDataRow(gvSTKL.FocusedRowHandle)
                 intID = CInt(drRow("ID").ToString)
             End If
-            C_Layout.ExecuteFormatSQL("T_STKL", "ID", intID, {
+            LanviVo.C_Layout.ExecuteFormatSQL("T_STKL", "ID", intID, {
                          {"ID", ucnID}, _
                          {"NUMMER", ucnNummer}, _
                          {"KURZ", uctKurz.Value}, _

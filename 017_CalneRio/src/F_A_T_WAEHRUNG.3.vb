@@ -127,7 +127,7 @@ Partial Public Class F_A_T_WAEHRUNG
 
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         Dim vWaehrungID As Integer
-        If Not C_Layout.RequiredCheckDX("", gcMain) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then Exit Sub
 
         ' The code check runs before the ID check, so only the first failing one is reported.
         If UniqueKurz() Then
@@ -161,14 +161,14 @@ Partial Public Class F_A_T_WAEHRUNG
 
         ' This also writes NATION and PREIS_TEXT, which the insert call does not pass. Both new
         ' and edited rows get all fields through here, keyed by ID.
-        C_Layout.ExecuteFormatSQL("T_WAEHRUNG", "ID", vWaehrungID, {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang}, {"NATION", uctNation}, {"PREIS_TEXT", uctPreisText}, {"LDNR", ucnLDNR}, {"STANDART", uccStandart}, {"UNZULASSIG", uccUnzulassig}})
+        LanviVo.C_Layout.ExecuteFormatSQL("T_WAEHRUNG", "ID", vWaehrungID, {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang}, {"NATION", uctNation}, {"PREIS_TEXT", uctPreisText}, {"LDNR", ucnLDNR}, {"STANDART", uccStandart}, {"UNZULASSIG", uccUnzulassig}})
 
         If uccStandart.ValueChecked Then
             ' Only one currency may be the default: after saving a default, every other row is
             ' cleared. The ID filter keeps the row just saved.
             DorlaVex.C_Data.ExecuteSQL("UPDATE T_WAEHRUNG SET STANDART = 0 WHERE ID <> " & vWaehrungID)
             ' The default currency's code is also written to the shared label in STRINGS.
-            C_Layout.ExecuteFormatSQL("STRINGS", "ID", 5173, {{"STRING_CUST_DE", uctKurz}})
+            LanviVo.C_Layout.ExecuteFormatSQL("STRINGS", "ID", 5173, {{"STRING_CUST_DE", uctKurz}})
         End If
 
 

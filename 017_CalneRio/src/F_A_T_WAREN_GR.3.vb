@@ -30,7 +30,7 @@ Partial Public Class F_A_T_WAREN_GR
 		Select Case tabName
 
 			Case xtpWarenGr.Name
-				If C_Layout.RequiredCheckDX("", gcWGruppe) = True Then
+				If LanviVo.C_Layout.RequiredCheckDX("", gcWGruppe) = True Then
 					' UniqueGR_Nr returns True when another active group already has this number,
 					' so True here means "duplicate" and the save stops before any row is
 					' inserted.
@@ -62,7 +62,7 @@ Partial Public Class F_A_T_WAREN_GR
 						wID = CType(gvGruppe.GetDataRow(gvGruppe.FocusedRowHandle)("ID").ToString, Int32)
 					End If
 
-					C_Layout.ExecuteFormatSQL("T_WAREN_GR", "ID", wID,
+					LanviVo.C_Layout.ExecuteFormatSQL("T_WAREN_GR", "ID", wID,
 													  {{"ID", ucnID},
 													  {"NUMMER", uctNummer},
 													  {"KURZ", uctKurz},
@@ -87,7 +87,7 @@ Partial Public Class F_A_T_WAREN_GR
 				End If
 
 			Case xtpWarenEinh.Name
-				If C_Layout.RequiredCheckDX("", gcWEinhei) = True Then
+				If LanviVo.C_Layout.RequiredCheckDX("", gcWEinhei) = True Then
 					Dim wID As Int32
 					If CType(bbiNeu.Tag, String) = "NEW" Then
 						Dim sqlInsert As String = "midetor_T_WAREN_EINH_INS"
@@ -98,7 +98,7 @@ Partial Public Class F_A_T_WAREN_GR
 						wID = CType(gvEinheit.GetDataRow(gvEinheit.FocusedRowHandle)("ID").ToString, Int32)
 					End If
 
-					C_Layout.ExecuteFormatSQL("T_WAREN_EINH", "ID", wID,
+					LanviVo.C_Layout.ExecuteFormatSQL("T_WAREN_EINH", "ID", wID,
 													  {{"ID", ucnID},
 													  {"NUMMER", uctNummerEinh},
 													  {"KURZ", uctKurzEinh},

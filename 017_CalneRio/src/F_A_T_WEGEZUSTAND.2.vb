@@ -6,6 +6,7 @@ Imports MidetorLocCore.C_Loc
 Imports JalviVia.C_Layout
 Imports SDTRD_VB = LanreTo.SDTRD_VB
 Imports DevExpress.XtraGrid
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_WEGEZUSTAND
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -139,7 +139,7 @@ Partial Public Class F_A_T_ZAHLART
 
         ' The checks run in this order: required fields, Kurz, ID, invoice direction. Nothing is
         ' written until all of them pass.
-        If C_Layout.RequiredCheckDX("", gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
 
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05")
@@ -176,7 +176,7 @@ Partial Public Class F_A_T_ZAHLART
                         ' The update key is the stored ID of the focused row. ucnID stays locked
                         ' outside insert mode, so it holds the same value.
                         intNewID = CInt(gvZahlart.GetDataRow(gvZahlart.FocusedRowHandle).Item("ID").ToString)
-                        C_Layout.ExecuteFormatSQL("T_ZAHLART", "ID", intNewID,
+                        LanviVo.C_Layout.ExecuteFormatSQL("T_ZAHLART", "ID", intNewID,
                              New Object(,) {
                                 {"ID", ucnID},
                                 {"NUMMER", ucnNummer},

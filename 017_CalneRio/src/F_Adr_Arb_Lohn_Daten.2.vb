@@ -18,16 +18,16 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
     ''' state, so they are editable only while editing.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcFerienguthabenMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcUberzeitMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcDienstaltersgeschenkMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcVonDatumFrei1Main)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcVonDatumFrei2Main)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcSollstundenfaktorMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcLohngruppeMain)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei1Main)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei2Main)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei3Main)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcFerienguthabenMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcUberzeitMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcDienstaltersgeschenkMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcVonDatumFrei1Main)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcVonDatumFrei2Main)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcSollstundenfaktorMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcLohngruppeMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei1Main)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei2Main)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcVonBisDatumFrei3Main)
 
         ' New needs viewing mode and a form that is not read-only, but no selected row.
         bbiNeu.Enabled = (Not bolReadOnly) And pValue

@@ -32,7 +32,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
             ' The required-field check covers only the controls inside this tab's main container.
             ' Fields on other tabs never block this save.
-            If C_Layout.RequiredCheckDX("", gcFerienguthabenMain) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcFerienguthabenMain) = False Then Exit Sub
 
             ' Balance rows are keyed by date, so a second row on the same date is refused before
             ' any write.
@@ -80,7 +80,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"MANUELLE_BUCHUNG", uccManuelleBuchungFerien},
                     {"BEMERKUNG", ucrBemerkung_Ferienguthaben}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -97,7 +97,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpUberzeit, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcUberzeitMain) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcUberzeitMain) = False Then Exit Sub
 
             If UniqueDatum() = False Then
                 C_MssgBox.ucMssgBox("Dieses Datum existiert bereits$", ucMssgBoxTyp.Disk + ucMssgBoxTyp.Exclamation)
@@ -134,7 +134,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"MANUELLE_BUCHUNG", uccManuelleBuchungUberzeit},
                     {"BEMERKUNG", ucrBemerkung_Uberzeit}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -147,7 +147,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpDienstaltersgeschenk, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcDienstaltersgeschenkMain) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcDienstaltersgeschenkMain) = False Then Exit Sub
 
             If UniqueDatum() = False Then
                 C_MssgBox.ucMssgBox("Dieses Datum existiert bereits$", ucMssgBoxTyp.Disk + ucMssgBoxTyp.Exclamation)
@@ -188,7 +188,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"IST_AKTUELLES_DAG", uccAktuellesDAG},
                     {"BEMERKUNG", ucrBemerkung_Dienstaltersgeschenk}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -201,7 +201,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpVonDatumFrei1, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcVonDatumFrei1Main) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcVonDatumFrei1Main) = False Then Exit Sub
 
             If UniqueDatum() = False Then
                 C_MssgBox.ucMssgBox("Dieses Datum existiert bereits$", ucMssgBoxTyp.Disk + ucMssgBoxTyp.Exclamation)
@@ -239,7 +239,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"MANUELLE_BUCHUNG", uccManuelleBuchungGuthabenFrei1},
                     {"BEMERKUNG", ucrBemerkung_VonDatumFrei1}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -252,7 +252,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpVonDatumFrei2, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcVonDatumFrei2Main) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcVonDatumFrei2Main) = False Then Exit Sub
 
             If UniqueDatum() = False Then
                 C_MssgBox.ucMssgBox("Dieses Datum existiert bereits$", ucMssgBoxTyp.Disk + ucMssgBoxTyp.Exclamation)
@@ -290,7 +290,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"MANUELLE_BUCHUNG", uccManuelleBuchungGuthabenFrei2},
                     {"BEMERKUNG", ucrBemerkung_VonDatumFrei2}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -303,7 +303,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpSollstundenfaktor, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcSollstundenfaktorMain) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcSollstundenfaktorMain) = False Then Exit Sub
 
             ' Date order is checked only when both dates are filled. Equal dates are rejected too,
             ' so the start must fall strictly before the end.
@@ -373,7 +373,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"FAKTOR", ucnFaktorSollSt},
                     {"BEMERKUNG", ucrBemerkung_Sollstundenfaktor}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -386,7 +386,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpLohngruppe, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcLohngruppeMain) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcLohngruppeMain) = False Then Exit Sub
 
             ' As on the target-hours tab, a period is accepted only if its start falls strictly
             ' before its end.
@@ -451,7 +451,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"ID_WARENKATALOG", uchArtikel},
                     {"BEMERKUNG", ucrBemerkung_Lohngruppe}
                     }
-            C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+            LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
             result = _sID
 
 
@@ -465,7 +465,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpVonBisDatumFrei1, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcVonBisDatumFrei1Main) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcVonBisDatumFrei1Main) = False Then Exit Sub
 
 
             ' Free value periods have no overlap check. Only the date order is enforced, and
@@ -511,7 +511,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"WERT", ucnWertFreiWert1},
                     {"BEMERKUNG", ucrBemerkung_VonBisDatumFrei1}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -524,7 +524,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpVonBisDatumFrei2, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcVonBisDatumFrei2Main) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcVonBisDatumFrei2Main) = False Then Exit Sub
 
             If (ucdDatumVonFreiWert2.Value <> "" And
                ucdDatumBisFreiWert2.Value <> "") AndAlso
@@ -567,7 +567,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"WERT", ucnWertFreiWert2},
                     {"BEMERKUNG", ucrBemerkung_VonBisDatumFrei2}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -580,7 +580,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
 
         ElseIf sIstselektiert = CType(xtpVonBisDatumFrei3, Control).Name Then
 
-            If C_Layout.RequiredCheckDX("", gcVonBisDatumFrei3Main) = False Then Exit Sub
+            If LanviVo.C_Layout.RequiredCheckDX("", gcVonBisDatumFrei3Main) = False Then Exit Sub
 
             If (ucdDatumVonFreiWert3.Value <> "" And
                ucdDatumBisFreiWert3.Value <> "") AndAlso
@@ -623,7 +623,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
                     {"WERT", ucnWertFreiWert3},
                     {"BEMERKUNG", ucrBemerkung_VonBisDatumFrei3}
                     }
-                C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
+                LanviVo.C_Layout.ExecuteFormatSQL(_sTable, _sKey, _sID, _arFields)
                 result = _sID
 
             End If
@@ -643,7 +643,7 @@ Partial Public Class F_Adr_Arb_Lohn_Daten
             {
             {"ID_USERS_ANDERUNG", C_SharedData.ID_User}, {"DATUM_ANDERUNG", "GETDATE()"}
             }
-        C_Layout.ExecuteFormatSQL(_sTableLohn, _sKeyLohn, _sIdLohn, _arFieldsLohn)
+        LanviVo.C_Layout.ExecuteFormatSQL(_sTableLohn, _sKeyLohn, _sIdLohn, _arFieldsLohn)
         ID_ADR = _sIdLohn
 
         ' This flag records that data changed while the form was open.

@@ -186,7 +186,7 @@ Partial Public Class F_Maschinenbuch
         Dim idMe As String
         Dim rowWarenkatalog As DataRow
 
-        If C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
 
         ' Prüfung
         strSQL = "SELECT NUMMER FROM MASCHINENBUCH" & " WHERE NUMMER='" & uctNummer.Value.Replace("'", "''") & "'" & " AND ID <> " & IdMaschinenbuch
@@ -240,7 +240,7 @@ Partial Public Class F_Maschinenbuch
 
         ' Save
 
-        C_Layout.ExecuteFormatSQL("MASCHINENBUCH", "ID", IdMaschinenbuch,
+        LanviVo.C_Layout.ExecuteFormatSQL("MASCHINENBUCH", "ID", IdMaschinenbuch,
                                   {{IIf(IdMaschinenbuch = 0, "ID_ACL", ""), C_SharedData.ID_ACL},
                                   {IIf(IdMaschinenbuch = 0, "ID_USERS", ""), C_SharedData.ID_User},
                                   {"NUMMER", uctNummer},

@@ -262,7 +262,7 @@ Partial Public Class F_ModelsDX
             End If
 
             ' A new layout starts as non-default, non-global and without an access level.
-            C_Layout.ExecuteFormatSQL("MODELS", "ID", IdModel, New Object(,) {
+            LanviVo.C_Layout.ExecuteFormatSQL("MODELS", "ID", IdModel, New Object(,) {
                 {"MODEL", strModels},
                 {"STANDART", 0},
                 {"NAME", strInput},

@@ -55,7 +55,7 @@ Partial Public Class F_WEB_Benutzer
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
         ' The detail group is enabled exactly when the form is not in browse mode.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcMain)
         '--------------------------------------------
         If gvWebBenutzer.RowCount > 0 And Not IsADR Then
             bbiNeu.Enabled = False
@@ -210,7 +210,7 @@ Partial Public Class F_WEB_Benutzer
         Dim F_DR As DataRow = gvWebBenutzer.GetDataRow(gvWebBenutzer.FocusedRowHandle)
 
         If gvWebBenutzer.FocusedRowHandle < 0 Then
-            C_Layout.ClearGroupBoxControlsValue(gcMain)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcMain)
         Else
 
             uctUSERNAME.Value = F_DR("USERNAME").ToString
@@ -259,7 +259,7 @@ Partial Public Class F_WEB_Benutzer
 
     Private Sub bbiNeu_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiNeu.ItemClick
         EnableButtons(False)
-        C_Layout.ClearGroupBoxControlsValue(gcMain)
+        JalviVia.C_Layout.ClearGroupBoxControlsValue(gcMain)
         ' The tag marks the pending action as a new record. Edit resets it to "" so the two modes
         ' can be told apart.
         bbiNeu.Tag = "NEW"

@@ -163,7 +163,7 @@ Partial Public Class F_WPV_Material
         If gvMaterial.FocusedRowHandle >= 0 Then lngID = gvMaterial.GetDataRow(gvMaterial.FocusedRowHandle)("ID").ToString
 
         ' If a required field is missing, nothing is written and the edit state stays open.
-        If C_Layout.RequiredCheckDX("", gcControls) <> True Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcControls) <> True Then Exit Sub
 
         'Neueintrag: ID aus der Datenbank bekommen: Update der Felder erfolgt am Schluss!
         If bbiNeu.Tag = "NEW" Then

@@ -47,7 +47,7 @@ Partial Public Class F_WPV_Sortiment
     ''' editing: only save and cancel stay usable.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
 
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative FocusedRowHandle, as on an empty grid, leaves nothing to edit or delete.

@@ -8,6 +8,8 @@ Imports JalviVia
 Imports DorlaVex
 Imports LanreTo
 Imports DevExpress.XtraGrid.Views.Grid
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Layout
 Partial Public Class F_WPV_Sortiment
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
@@ -198,7 +200,7 @@ Partial Public Class F_WPV_Sortiment
             End If
 
             ' CAL_ERLOS is not written here; it is derived from price and quantity.
-            C_Layout.ExecuteFormatSQL("WPV_PLAN_SORTIMENT", "ID", MaxId, New Object(,) {{"LDNR", ucnLDNR},
+            LanviVo.C_Layout.ExecuteFormatSQL("WPV_PLAN_SORTIMENT", "ID", MaxId, New Object(,) {{"LDNR", ucnLDNR},
                      {"BEMERKUNG", ucrBemerkung}, {"ID_USERS_ANDERUNG", ID_User}, {"DATUM_ANDERUNG", "GETDATE()"}, {"ID_TSM_HAG_WPV", uchHaGr}, {"ID_TSM_HSG_WPV", uchHsGr}, {"ID_TSM_GKLG_WPV", uchGklGr}, {"MENGE", ucnMenge},
                       {"LAENGE", ucnLange}, {"LAENGE_ZUGABE", ucnLangeZugabe}, {"DM_ZOPF", ucnDmZopf}, {"DM", ucnDM}, {"ERLOS", ucnDErlos}})
 

@@ -18,7 +18,7 @@ Partial Public Class F_Waldpflegevertrag
         Dim Sql As String = ""
         Select Case xtcWpv.SelectedTabPage.Name
             Case xtpWpvKopf.Name
-                If Not C_Layout.RequiredCheckDX("", gcWpvKopf) Then Exit Sub
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcWpvKopf) Then Exit Sub
                 ' The duplicate check rejects a second contract with the same owner, number and
                 ' forest-year. It excludes the current record's own ID, so re-saving an existing
                 ' contract does not match itself. For a new contract Id_Wpv is still 0, so every
@@ -56,7 +56,7 @@ Partial Public Class F_Waldpflegevertrag
                 End If
                 ' This update runs after an insert as well, so it writes the remaining header
                 ' fields the insert procedure does not take.
-                C_Layout.ExecuteFormatSQL("WPV_KOPF", "ID", Id_Wpv,
+                LanviVo.C_Layout.ExecuteFormatSQL("WPV_KOPF", "ID", Id_Wpv,
                                          {{"NUMMER", uctNummer},
                                           {"BEMERKUNG", ucrBemerkung},
                                           {"LAUFZEITBEGINN", ucdLaufzeitbeginn},
@@ -71,7 +71,7 @@ Partial Public Class F_Waldpflegevertrag
                 EnableButtons(True)
 
             Case xtpWpvPlanung.Name
-                If Not C_Layout.RequiredCheckDX("", gcWpvPlan) Then Exit Sub
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcWpvPlan) Then Exit Sub
                 ' bbiNeu.Tag decides between inserting a new plan row and updating the focused
                 ' one. Edit clears the tag, so an edit save always updates the focused row.
                 If CStr(bbiNeu.Tag) = "NEW" Then
@@ -86,7 +86,7 @@ Partial Public Class F_Waldpflegevertrag
                 Else
                     ID = gvPlanung.GetDataRow(gvPlanung.FocusedRowHandle).Item("ID").ToString
                 End If
-                C_Layout.ExecuteFormatSQL("WPV_PLAN", "ID", ID,
+                LanviVo.C_Layout.ExecuteFormatSQL("WPV_PLAN", "ID", ID,
                                           {
                                          {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                          {"DATUM_ANDERUNG", "GETDATE()"},
@@ -196,7 +196,7 @@ Partial Public Class F_Waldpflegevertrag
                 RefreshPlanung(ID)
 
             Case xtpWpvNachweis.Name
-                If Not C_Layout.RequiredCheckDX("", gcLNW) Then Exit Sub
+                If Not LanviVo.C_Layout.RequiredCheckDX("", gcLNW) Then Exit Sub
                 If CStr(bbiNeu.Tag) = "NEW" Then
                     Dim PName() As SqlParameter = {C_Data.ParBindInt32("ID_WPV", Id_Wpv),
                                                        C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)}
@@ -204,7 +204,7 @@ Partial Public Class F_Waldpflegevertrag
                 Else
                     ID = gvNachweis.GetDataRow(gvNachweis.FocusedRowHandle).Item("ID").ToString
                 End If
-                C_Layout.ExecuteFormatSQL("WPV_NACHWEIS", "ID", ID,
+                LanviVo.C_Layout.ExecuteFormatSQL("WPV_NACHWEIS", "ID", ID,
                                          {{"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                           {"DATUM_ANDERUNG", "GETDATE()"},
                                           {"DATUM_RECH", ucdDatum_Rech},

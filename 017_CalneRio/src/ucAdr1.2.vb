@@ -147,7 +147,7 @@ Partial Public Class ucAdr1
         ' False enables editing. Run calls this with True, so the tab opens locked.
         bolEditMode = Not Value
         'ControlDx
-        C_Layout.EnabledGroupBoxDX(Not Value, gcAdresse1)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcAdresse1)
         ' The logo context menu is only available while editing.
         peLogo.Properties.ShowMenu = Not Value 'Erlauben des Foto-DropDowns
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class ucAdrTabAnsprech
         ' A negative handle includes the case of no focused data row. The detail group is then
         ' emptied instead of read.
         If gvAnsprch.FocusedRowHandle < 0 Then
-            C_Layout.ClearGroupBoxControlsValue(gcAnsprech)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcAnsprech)
         Else
             uchAdrAnspP.ValueID = drRow.Item("ID_ADR_ANSPP").ToString
             uchAdrAnspP.Value = drRow.Item("NUMMER").ToString

@@ -12,6 +12,7 @@ Imports DorlaVex
 Imports LanviVo
 Imports GalleZa
 Imports ZenroRa
+Imports WfpLocCore.C_Loc
 Partial Public Class ucAdrTabBank
     Inherits DevExpress.XtraEditors.XtraUserControl
     Implements IAdrTabControls

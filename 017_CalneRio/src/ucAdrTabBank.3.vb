@@ -10,7 +10,7 @@ Partial Public Class ucAdrTabBank
             Return 0
         End If
         Dim lID As Integer = 0
-        If Not C_Layout.RequiredCheckDX("", gcBanks) Then
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcBanks) Then
             Return 0
         End If
         ' Either an IBAN, or both a bank code and an account number, must be given.
@@ -120,7 +120,7 @@ Partial Public Class ucAdrTabBank
         End If
         ' An empty bank Tag writes "" to ID_T_BLZ; otherwise "0" & Tag gives the numeric ID, for
         ' example "0" & "42" = 42.
-        C_Layout.ExecuteFormatSQL("ADR_BANK", "ID", lID, New Object(,) {{"ID_USERS_ANDERUNG", C_SharedData.ID_User}, {"DATUM_ANDERUNG", "GETDATE()"}, {"ID_T_BLZ", If(Not ucnBLZ.Tag Is Nothing AndAlso ucnBLZ.Tag <> "", CInt("0" & ucnBLZ.Tag.ToString()), "")}, {"KONTO", uctKonto}, {"IBAN", uctIBAN}, {"ID_T_WAEHRUNG", uchWahrung}, {"BEMERKUNG", ucrBankBemerkung}, {"KONTOINHABER", uctKontoinhaber}, {"MANDAT_NR", uctMandatNr}, {"GLAUBIGER_ID", uctGlaubigerID}, {"DAT_VON", ucdBankDatVon}, {"DAT_BIS", ucdBankDatBis},
+        LanviVo.C_Layout.ExecuteFormatSQL("ADR_BANK", "ID", lID, New Object(,) {{"ID_USERS_ANDERUNG", C_SharedData.ID_User}, {"DATUM_ANDERUNG", "GETDATE()"}, {"ID_T_BLZ", If(Not ucnBLZ.Tag Is Nothing AndAlso ucnBLZ.Tag <> "", CInt("0" & ucnBLZ.Tag.ToString()), "")}, {"KONTO", uctKonto}, {"IBAN", uctIBAN}, {"ID_T_WAEHRUNG", uchWahrung}, {"BEMERKUNG", ucrBankBemerkung}, {"KONTOINHABER", uctKontoinhaber}, {"MANDAT_NR", uctMandatNr}, {"GLAUBIGER_ID", uctGlaubigerID}, {"DAT_VON", ucdBankDatVon}, {"DAT_BIS", ucdBankDatBis},
                                   {"RECHNUNG", uccBankRechnung}, {"RECHNUNG2", uccBankRechnung2}, {"GUTSCHRIFT", uccBankGutschrift}, {"GUTSCHRIFT2", uccBankGutschrift2}, {"BEITRAEGE", uccBankBeitrage}, {"UNZULASSIG", uccBankUnzulassig}})
         ' This runs after the save so that lID is known for new rows. It clears the purpose on
         ' every other account of the address, inadmissible ones included.

@@ -2,6 +2,7 @@ Imports LanviVo
 Imports JalviVia
 Imports CalbeTra
 Imports DorlaVex
+Imports LanviVo.C_MssgBox
 
 Partial Public Class ucAdrTabBank
     Inherits DevExpress.XtraEditors.XtraUserControl
@@ -16,7 +17,7 @@ Partial Public Class ucAdrTabBank
         ' A negative handle has no data row, for example in an empty grid, so pdrBank is read only
         ' in the Else branch.
         If gvBank.FocusedRowHandle < 0 Then
-            C_Layout.ClearGroupBoxControlsValue(gcBanks)
+            JalviVia.C_Layout.ClearGroupBoxControlsValue(gcBanks)
             ' An empty Tag marks that no bank is selected.
             ucnBLZ.Tag = ""
         Else

@@ -141,8 +141,8 @@ Partial Public Class ucAdrTabFoerderung
     ''' </summary>
     Public Sub EnableButtons(ByVal pValue As Boolean) Implements IAdrTabControls.EnableButtons
 
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcFoerderungPlatz)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcFoerderungFrei)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcFoerderungPlatz)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcFoerderungFrei)
 
         '---- bbar Adresse ----------------------------------------------------------------------
         bbiNeu.Enabled = pValue

@@ -302,7 +302,7 @@ Partial Public Class ucAdrTabLohn
         ' A return of 0 means nothing was written. The tab stays in edit mode so the input can be
         ' corrected.
         If ValidateChildren() = False Then Return 0
-        If C_Layout.RequiredCheckDX("", gcLohnControls) = False Then Return 0
+        If LanviVo.C_Layout.RequiredCheckDX("", gcLohnControls) = False Then Return 0
 
         If Id_Adr_Lohn = 0 Then
             ' The update below is keyed by ID_ADR, not by this ID, so the row has to exist before
@@ -312,7 +312,7 @@ Partial Public Class ucAdrTabLohn
 
         ' Controls are passed as objects, while lookups pass their ValueID string. Adding a column
         ' here also needs a matching read in RefreshLohn.
-        Call C_Layout.ExecuteFormatSQL("ADR_ARB_LOHN", "ID_ADR", IdAdr, _
+        Call LanviVo.C_Layout.ExecuteFormatSQL("ADR_ARB_LOHN", "ID_ADR", IdAdr, _
             New Object(,) _
             {
                 {"DATUM_EINTRITT", ucdLohnEintritt},

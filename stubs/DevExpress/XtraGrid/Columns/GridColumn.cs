@@ -63,6 +63,8 @@ namespace DevExpress.XtraGrid.Columns
         public FixedStyle Fixed { get; set; }
 
         public GridColumnSummaryItemCollection Summary { get; } = new GridColumnSummaryItemCollection();
+        /// <summary>The column's first summary item, made when there is none.</summary>
+        public GridColumnSummaryItem SummaryItem { get { if (Summary.Count == 0) Summary.Add(new GridColumnSummaryItem { FieldName = FieldName }); return Summary[0] as GridColumnSummaryItem ?? new GridColumnSummaryItem(); } }
         public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
         public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
         public FormatInfo DisplayFormat { get; } = new FormatInfo();

@@ -6,5 +6,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AllowIncrementalSearch { get; set; }
         public bool Editable { get; set; } = true;
         public bool ReadOnly { get; set; }
+        public bool AllowAddRows { get; set; } = true;
+        public bool AllowDeleteRows { get; set; } = true;
     }
 }

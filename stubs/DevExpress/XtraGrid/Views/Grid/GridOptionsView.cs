@@ -11,5 +11,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ColumnAutoWidth { get; set; } = true;
         public GroupFooterShowMode GroupFooterShowMode { get; set; } = GroupFooterShowMode.VisibleIfExpanded;
         public bool UseParentAutoScaleFactor { get; set; }
+        public NewItemRowPosition NewItemRowPosition { get; set; } = NewItemRowPosition.None;
+        public bool ShowViewCaption { get; set; }
+        public DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode ShowFilterPanelMode { get; set; }
     }
 }
