@@ -7,7 +7,7 @@ Imports Xunit
 ''' <summary>
 ''' LanviVo's session rights on a fresh stand-in database (made from db/) in a temp folder.
 ''' </summary>
-Partial Public Class LanviVoTests
+Public Class LanviVoTests
     Implements IDisposable
 
     Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "lanvivo-" & Guid.NewGuid().ToString("N"))
@@ -114,6 +114,51 @@ Partial Public Class LanviVoTests
             Assert.Equal(New Point(120, 80), f.Location)
             Assert.Equal(New Size(400, 300), f.Size)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub LizenzFill_WithoutLicenceRows_GivesNoSeats_AndABadKeyGivesNone()
+        C_SharedData.LizenzFill()
+        Assert.Equal(0, C_SharedData.Lizenz("BASIS"))
+        Assert.Equal(0, C_SharedData.LizenzId("BASIS"))
+
+        C_Data.ExecuteSQL("INSERT INTO LIZENZ_MODULE (MODULE, MODULE_KEY, ANZAHL) VALUES ('BASIS', 'not-a-key', 5)")
+        C_SharedData.LizenzFill()
+        Assert.Equal(0, C_SharedData.Lizenz("BASIS"))
+        Assert.Equal(1, C_SharedData.LizenzId("BASIS"))
+        Assert.True(IsDBNull(C_Data.Table("SELECT MODULE_KEY FROM LIZENZ_MODULE").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Optionen_WrittenValuesReadBack_AndAMissingOneIsEmpty()
+        C_Optionen.SetText("DEMO_CLIENT", "NRW")
+        C_Optionen.SetNumber("CHECK_SETTINGS_ON_START", 7)
+        Assert.Equal("NRW", C_Optionen.GetText("DEMO_CLIENT"))
+        Assert.Equal(7, C_Optionen.GetNumber("CHECK_SETTINGS_ON_START"))
+        Assert.Equal("", C_Optionen.GetText("NO_SUCH_OPTION"))
+    End Sub
+
+    <Fact>
+    Public Sub Lock_OwnLockOpensAgain_AndLockOffReleasesIt()
+        Dim count As Func(Of Integer) = Function() CInt(C_Data.Table("SELECT COUNT(*) FROM LOCK_USERS WHERE ID_USERS = 1 AND ID_ADR = 42").Rows(0)(0))
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Assert.Equal(1, count())
+        ' The same user opens the record again without a second lock row.
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Assert.Equal(1, count())
+        C_Lock.LockOff("ID_ADR", 42)
+        Assert.Equal(0, count())
+    End Sub
+
+    <Fact>
+    Public Sub Lock_HeldByAUserWithoutSession_IsReleasedAndTaken()
+        C_Data.ExecuteSQL("INSERT INTO USERS (KURZ) VALUES ('OTHER')")
+        C_Data.ExecuteSQL("INSERT INTO LOCK_USERS (ID_USERS, ID_ADR) VALUES (2, 42)")
+        ' sp_who2 lists no session of user 2: its lock is stale, goes, and user 1 locks the record.
+        Assert.True(C_Lock.LockOn("ID_ADR", 42, False))
+        Dim holders As DataTable = C_Data.Table("SELECT ID_USERS FROM LOCK_USERS WHERE ID_ADR = 42")
+        Assert.Equal(1, holders.Rows.Count)
+        Assert.Equal(1, CInt(holders.Rows(0)(0)))
     End Sub
 
 End Class
