@@ -858,6 +858,53 @@ Partial Public Class C_FormAction
     End Function
 
 
+    ''' <summary>
+    ''' F1: Hilfe zum fokussierten Control (oder dem Control unter dem Cursor), sonst zum Formular
+    ''' </summary>
+    Private Shared Function ShowHelpSystem(f As Object) As Boolean
+        Dim ctrl As System.Windows.Forms.Control = FindFocussedControl(f)
+        If ctrl Is Nothing Then ctrl = FindControlAtCursor(f)
+
+        Dim strFindText As String = f.Name.ToString
+        If ctrl IsNot Nothing AndAlso HasObjectProperty(ctrl, "ValueCaption") Then
+            If CType(ctrl, Object).ValueCaption.ToString <> "" Then strFindText = CType(ctrl, Object).ValueCaption.ToString
+        End If
+        Return ShowHelpSystemString(strFindText)
+    End Function
+
+    ''' <summary>
+    ''' F2: öffnet den Link (Web- oder Mailadresse) aus dem Wert des fokussierten Controls
+    ''' </summary>
+    Private Shared Function OpenURL(f As Object) As Boolean
+        Dim ctrl As System.Windows.Forms.Control = FindFocussedControl(f)
+        If ctrl Is Nothing Then ctrl = FindControlAtCursor(f)
+        If ctrl Is Nothing OrElse Not HasObjectProperty(ctrl, "Value") Then Return False
+
+        Dim strUrl As String = Trim(If(CType(ctrl, Object).Value, "").ToString)
+        If Regex.IsMatch(strUrl, "^[^@\s]+@[^@\s]+\.[a-zA-Z]{2,}$") Then
+            strUrl = "mailto:" & strUrl
+        ElseIf Regex.IsMatch(strUrl, "^www\.", RegexOptions.IgnoreCase) Then
+            strUrl = "http://" & strUrl
+        ElseIf Not Regex.IsMatch(strUrl, "^(https?|ftp)://", RegexOptions.IgnoreCase) Then
+            Return False
+        End If
+        Try
+            Process.Start(New ProcessStartInfo() With {.FileName = strUrl, .UseShellExecute = True})
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Element des Ribbons (Link oder Item) in das Objekt wandeln, das Name und Caption trägt (das BarItem)
+    ''' </summary>
+    Private Shared Function ConvertRibbonObject(obj As Object) As Object
+        If obj Is Nothing Then Return Nothing
+        If HasObjectProperty(obj, "Item") AndAlso Not TypeOf obj Is BarItem Then Return obj.Item
+        Return obj
+    End Function
+
     Private Shared Function FindFocussedControl(ctrParent As Object) As System.Windows.Forms.Control
         Dim occontrol As System.Windows.Forms.Control
 

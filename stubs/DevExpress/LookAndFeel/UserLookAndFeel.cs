@@ -12,5 +12,6 @@ namespace DevExpress.LookAndFeel
         public void SetSkinStyle(string skinName) { SkinName = skinName; }
         public void SetSkinStyle(string skinName, string paletteName) { SkinName = skinName; PaletteName = paletteName; }
         public string PaletteName { get; set; }
+        public string ActiveSkinName { get { return ActiveLookAndFeel.SkinName; } }
     }
 }

@@ -32,6 +32,9 @@ namespace DevExpress.XtraBars
         /// <summary>The item of a link; the links of the stand-in's link collections are the items themselves.</summary>
         public BarItem Item => this;
         public DevExpress.Utils.DefaultBoolean ShowItemShortcut { get; set; }
+        public BarShortcut ItemShortcut { get; set; }
+        /// <summary>The item's image (ImageOptions.Image).</summary>
+        public System.Drawing.Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
         /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
         internal ToolStripItem Strip
         {

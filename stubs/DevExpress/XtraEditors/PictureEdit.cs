@@ -12,6 +12,7 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>Raised when the image changes.</summary>
         public event EventHandler EditValueChanged;
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         public object EditValue { get { return Image; } set { Image = value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
         System.Windows.Forms.ToolTip toolTip;

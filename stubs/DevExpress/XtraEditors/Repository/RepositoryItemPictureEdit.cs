@@ -13,6 +13,7 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.PictureSizeMode SizeMode { get; set; }
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public System.Drawing.ContentAlignment PictureAlignment { get; set; } = System.Drawing.ContentAlignment.MiddleCenter;
+        public ContextMenuStrip ContextMenuStrip { get; set; }
         public int ZoomPercent { get; set; } = 100;
         public System.Drawing.Drawing2D.InterpolationMode PictureInterpolationMode { get; set; }
         public DevExpress.XtraEditors.Controls.CameraMenuItemVisibility ShowCameraMenuItem { get; set; }

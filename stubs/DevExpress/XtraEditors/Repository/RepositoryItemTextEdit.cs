@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         private int _maxLength;
         public RepositoryItemTextEdit() { AdvancedModeOptions = new DevExpress.XtraEditors.TextEditAdvancedModeOptions(this); }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>
         public int MaxLength

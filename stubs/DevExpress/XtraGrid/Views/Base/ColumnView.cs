@@ -69,6 +69,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }
         public void SetFocusedRowCellValue(string fieldName, object value) { SetRowCellValue(FocusedRowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         public int TopRowIndex { get; set; }
+        public void MoveFirst() { if (RowCount > 0) FocusedRowHandle = 0; }
         public void MoveLast() { FocusedRowHandle = RowCount - 1; }
         public bool IsNewItemRow(int rowHandle) { return rowHandle == DevExpress.XtraGrid.GridControl.NewItemRowHandle; }
         public bool UpdateCurrentRow() { return ValidateRowData(FocusedRowHandle); }
