@@ -489,7 +489,7 @@ Friend Class AppMgr
             Dim myErrLogSpeicherpfad As String = C_SharedData.WindowsTempPath
 
             'Funktion Err App in DB Eintragen und nach Speicherpfad abfragen!!!
-            Call ObraBex.ucMssgBox.ucMssgBox(exceptionMessage & " " & ErrorMeldung, "Fehler", ObraBex.ucMssgBox.ucMssgBoxTyp.Error, C_Loc.Language, myErrLogSpeicherpfad, C_SharedData.Zoom, exceptionMessage1 & exceptionMessage2)
+            Call ObraBex.ucMssgBox.v(exceptionMessage & " " & ErrorMeldung, "Fehler", ObraBex.ucMssgBox.ucMssgBoxTyp.Error, C_Loc.Language, myErrLogSpeicherpfad, C_SharedData.Zoom, exceptionMessage1 & exceptionMessage2)
             IsErrorDetailsShown = True
 
             'Mail Achtung

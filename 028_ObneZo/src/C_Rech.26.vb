@@ -276,7 +276,7 @@ Partial Public Class C_Rech
                 Return result
             Case RalnoZo.eGenCheck.Error_Prod
                 Dim path1 As String = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-                ObraBex.ucMssgBox.ucMssgBox(Gen.errSepa, "Fehler", ObraBex.ucMssgBox.ucMssgBoxTyp.errMsg, WfpLocCore.C_Loc.Language, path1, LanviVo.C_SharedData.Zoom, Gen.errSepa)
+                ObraBex.ucMssgBox.v(Gen.errSepa, "Fehler", ObraBex.ucMssgBox.ucMssgBoxTyp.errMsg, WfpLocCore.C_Loc.Language, path1, LanviVo.C_SharedData.Zoom, Gen.errSepa)
                 Return result
             Case RalnoZo.eGenCheck.CriticalError_Prod
                 C_MssgBox.ucMssgBox("Exportieren xml-Datei [" & System.IO.Path.GetFileName(path) & "] war nicht erfolgreich. {" & vbCrLf &

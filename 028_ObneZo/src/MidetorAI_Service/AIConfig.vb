@@ -1,0 +1,98 @@
+Imports LanviVo
+Imports ObneZo.MidetorAI_Entity
+
+Namespace MidetorAI_Service
+
+    ''' <summary>
+    ''' Written from its callers (C_AI, the AI services and forms; no part holds it): the AI
+    ''' settings, read from the OPTIONEN table. No service address is built in: the Azure endpoint
+    ''' is the setting AI_AZURE_ENDPOINT, and with no key set the provider is not usable.
+    ''' </summary>
+    Public Class AIConfig
+
+        Private Shared _instance As AIConfig
+
+        Public Shared ReadOnly Property Instance As AIConfig
+            Get
+                If _instance Is Nothing Then
+                    _instance = New AIConfig()
+                    _instance.LoadFromDatabase()
+                End If
+                Return _instance
+            End Get
+        End Property
+
+        Public Shared Sub ReloadConfiguration()
+            _instance = Nothing
+        End Sub
+
+        Public Property SelectedProvider As AIProviderType = AIProviderType.Gallebex
+        Public Property AzureOpenAIEndpoint As String = ""
+        Public Property AzureOpenAIKey As String = ""
+        Public Property AzureDeploymentName As String = ""
+        Public Property OpenAIApiKey As String = ""
+        Public Property OpenAIModel As String = ""
+        Public Property GallebexApiKey As String = ""
+        Public Property GallebexModel As String = ""
+        Public Property MaxTokensPerRequest As Integer = 4096
+        Public Property Temperature As Double = 0.7
+        Public Property AllowDataTransfer As Boolean = False
+
+        Public Sub LoadFromDatabase()
+            Dim lProvider As String = C_Optionen.GetText("AI_PROVIDER")
+            If IsNumeric(lProvider) AndAlso [Enum].IsDefined(GetType(AIProviderType), CInt(lProvider)) Then SelectedProvider = CType(CInt(lProvider), AIProviderType)
+            AzureOpenAIEndpoint = C_Optionen.GetText("AI_AZURE_ENDPOINT")
+            AzureOpenAIKey = Decrypt(C_Optionen.GetText("AI_AZURE_KEY"))
+            AzureDeploymentName = C_Optionen.GetText("AI_AZURE_DEPLOYMENT")
+            OpenAIApiKey = Decrypt(C_Optionen.GetText("AI_OPENAI_KEY"))
+            OpenAIModel = C_Optionen.GetText("AI_OPENAI_MODEL")
+            GallebexApiKey = Decrypt(C_Optionen.GetText("AI_CHAT_GALLEBEX_KEY"))
+            GallebexModel = C_Optionen.GetText("AI_CHAT_GALLEBEX_MODEL")
+            If C_Optionen.GetNumber("AI_MAX_TOKENS") > 0 Then MaxTokensPerRequest = C_Optionen.GetNumber("AI_MAX_TOKENS")
+            If C_Optionen.GetDouble("AI_TEMPERATURE") > 0 Then Temperature = C_Optionen.GetDouble("AI_TEMPERATURE")
+            AllowDataTransfer = C_Optionen.GetNumber("AI_ALLOW_DATA_TRANSFER") = 1
+        End Sub
+
+        ' Keys are stored the way C_AI.ApiKeySave writes them.
+        Private Shared Function Decrypt(pValue As String) As String
+            If pValue = "" Then Return ""
+            Try
+                Return LanreTo.C_Password.PasswordDecryptGet(pValue, "<encryption-password>", "<encryption-vector>")
+            Catch
+                Return ""
+            End Try
+        End Function
+
+        Public Function GetProviderDisplayName() As String
+            Select Case SelectedProvider
+                Case AIProviderType.AzureOpenAI : Return "Azure OpenAI" & If(AzureDeploymentName = "", "", " (" & AzureDeploymentName & ")")
+                Case AIProviderType.OpenAI : Return "OpenAI" & If(OpenAIModel = "", "", " (" & OpenAIModel & ")")
+                Case AIProviderType.Gallebex : Return "Anthropic Gallebex" & If(GallebexModel = "", "", " (" & GallebexModel & ")")
+                Case Else : Return SelectedProvider.ToString()
+            End Select
+        End Function
+
+        ''' <summary>
+        ''' (valid, errorMessage): the selected provider has what it needs to be called.
+        ''' </summary>
+        Public Function Validate() As (valid As Boolean, errorMessage As String)
+            Select Case SelectedProvider
+                Case AIProviderType.AzureOpenAI
+                    If AzureOpenAIEndpoint = "" Then Return (False, "AI_AZURE_ENDPOINT fehlt")
+                    If AzureOpenAIKey = "" Then Return (False, "AI_AZURE_KEY fehlt")
+                    If AzureDeploymentName = "" Then Return (False, "AI_AZURE_DEPLOYMENT fehlt")
+                Case AIProviderType.OpenAI
+                    If OpenAIApiKey = "" Then Return (False, "AI_OPENAI_KEY fehlt")
+                    If OpenAIModel = "" Then Return (False, "AI_OPENAI_MODEL fehlt")
+                Case AIProviderType.Gallebex
+                    If GallebexApiKey = "" Then Return (False, "AI_CHAT_GALLEBEX_KEY fehlt")
+                    If GallebexModel = "" Then Return (False, "AI_CHAT_GALLEBEX_MODEL fehlt")
+                Case Else
+                    Return (False, GetProviderDisplayName() & " wird nicht unterstützt")
+            End Select
+            Return (True, "")
+        End Function
+
+    End Class
+
+End Namespace
