@@ -12,6 +12,10 @@ Public Class C_LogistikDLL
         Service = 2
         ActionExe = 3
         None = -1
+        ''' <summary>
+        ''' The name the main program (028 AppMgr) sets: the desktop application.
+        ''' </summary>
+        ObneZo = DesktopApp
     End Enum
 
     ''' <summary>

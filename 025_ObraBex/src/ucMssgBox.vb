@@ -38,6 +38,11 @@ Public Class ucMssgBox
         Sicher = 4
         OKOnly = 0
         SicherAbrech = 3
+        ''' <summary>
+        ''' Names 028_ObneZo passes for an error box.
+        ''' </summary>
+        [Error] = Fehler
+        errMsg = Fehler
     End Enum
 
     Public Shared WriteOnly Property textOK As String

@@ -36,6 +36,15 @@ Public Class C_RepSharedData
         End Set
     End Property
 
+    ' DPAPI state of the session for the reports: set once after the program has read the master password.
+    Public Shared Property DPAPIEnabled As Boolean = False
+    Public Shared Property DPAPIMasterPassword As String
+
+    Public Shared Sub InitializeDPAPI(pDPAPIEnabled As Boolean, pMasterPassword As String)
+        DPAPIEnabled = pDPAPIEnabled
+        DPAPIMasterPassword = If(pDPAPIEnabled, pMasterPassword, Nothing)
+    End Sub
+
     ''' <summary>
     ''' Allgemeine Report-Einstellungen vornehmen
     ''' </summary>
