@@ -8,6 +8,7 @@ Public Class ObneZoTests
         Dim dir = Path.Combine(Path.GetTempPath(), "obnezo_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)
         Dim ini = Path.Combine(dir, "ObneZo_ini.xml")
+        Dim iniBefore = LanviVo.C_SharedData.IniFilePath
         Try
             ' As AppMgr.Main starts: the ini file is made, then the version check reads it.
             LanviVo.C_SharedData.IniFilePath = ini
@@ -17,6 +18,7 @@ Public Class ObneZoTests
             Assert.True(Global.ObneZo.C_Reinstall.RunReinstal("0.0.0.0", "1.2.3.4", "ObneZo"))
             Assert.Equal("1.2.3.4", Global.ObneZo.C_Reinstall.ReadLastVersion())
         Finally
+            LanviVo.C_SharedData.IniFilePath = iniBefore
             Directory.Delete(dir, True)
         End Try
     End Sub
