@@ -338,6 +338,10 @@ Public Class C_Data
             Return Table(CommandType.StoredProcedure, NameOfStoredProc, Par)
         End If
     End Function
+    ''' <summary>A procedure (or SELECT) with one parameter.</summary>
+    Public Shared Function Table(NameOfStoredProc As String, Par As SqlParameter) As DataTable
+        Return Table(NameOfStoredProc, New SqlParameter() {Par})
+    End Function
     Public Shared Function Table(strSQL As String) As DataTable
         Return Table(CommandType.Text, strSQL, Array.Empty(Of SqlParameter))
     End Function

@@ -33,8 +33,9 @@ Public Class C_XrechValidationServicePeppol
 #Region "Constructor"
 
     Public Sub New()
-        serviceExternalEndPointUrl = "https://peppol.helger.com/wsdvs"
-        serviceExternalWsdlUrl = "https://peppol.helger.com/wsdvs?wsdl"
+        ' The validator is reached only at the address of the setting XRECH_VALID_PEPPOL_URL (on this machine).
+        serviceExternalEndPointUrl = LanviVo.C_Optionen.GetText("XRECH_VALID_PEPPOL_URL")
+        serviceExternalWsdlUrl = serviceExternalEndPointUrl & "?wsdl"
         serviceExternalUblSchema = "de.xrechnung:ubl-invoice:3"
     End Sub
 
@@ -63,7 +64,7 @@ Public Class C_XrechValidationServicePeppol
         'Create a new ValidationResult object
         Dim validationResult As New XrechValidationResult
 
-        Dim client As New WSDVSPortClient(WSDVSPortClient.EndpointConfiguration.WSDVSPort)
+        Dim client As New WSDVSPortClient(WSDVSPortClient.EndpointConfiguration.WSDVSPort, serviceExternalEndPointUrl)
         ' Create the request object
         Dim vRequest As New RequestType With {.XML = XDocument.Load(pPathXml).ToString(), .VESID = pUblSchema, .displayLocale = "de"}
         Try

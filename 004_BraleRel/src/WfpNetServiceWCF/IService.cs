@@ -1,6 +1,6 @@
 #pragma warning disable 1591
 
-namespace WfpNetServiceWCF {
+namespace CalneRio.WfpNetServiceWCF {
     
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.2.0-preview1.23462.5")]
     [System.ServiceModel.ServiceContractAttribute(ConfigurationName="WfpNetServiceWCF.IService")]

@@ -1,4 +1,4 @@
-namespace XrechValidationPeppol {
+namespace CalneRio.XrechValidationPeppol {
     using System;
 
 
@@ -11,6 +11,8 @@ namespace XrechValidationPeppol {
         WARN,
         
         ERROR,
+        
+        fatal,
     }
     
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.2.0-preview1.23462.5")]
