@@ -26,11 +26,17 @@ namespace ObneZoLicenceService {
             this.Endpoint.Name = endpointConfiguration.ToString();
         }
 
-        public LizenzKeyAnfordernResponse LizenzKeyAnfordern(LizenzKeyAnfordernRequest request) { return base.Channel.LizenzKeyAnfordern(request); }
-        public ModulKeysAnfordernResponse ModulKeysAnfordern(ModulKeysAnfordernRequest request) { return base.Channel.ModulKeysAnfordern(request); }
-        public Log_WFS_FlaecheResponse Log_WFS_Flaeche(Log_WFS_FlaecheRequest request) { return base.Channel.Log_WFS_Flaeche(request); }
-        public Log_AppInformationResponse Log_AppInformation(Log_AppInformationRequest request) { return base.Channel.Log_AppInformation(request); }
-        public GetDataResponse GetData(GetDataRequest request) { return base.Channel.GetData(request); }
+        public LizenzKeyAnfordernResponse LizenzKeyAnfordern(LizenzKeyAnfordernRequest request) { throw Refused(); }
+        public ModulKeysAnfordernResponse ModulKeysAnfordern(ModulKeysAnfordernRequest request) { throw Refused(); }
+        public Log_WFS_FlaecheResponse Log_WFS_Flaeche(Log_WFS_FlaecheRequest request) { throw Refused(); }
+        public Log_AppInformationResponse Log_AppInformation(Log_AppInformationRequest request) { throw Refused(); }
+        public GetDataResponse GetData(GetDataRequest request) { throw Refused(); }
+
+        // The licence server is not to be had: every call is refused as by a host that takes no
+        // connection, so no key or module key is ever handed out and the licence check stays in force.
+        private System.ServiceModel.EndpointNotFoundException Refused() {
+            return new System.ServiceModel.EndpointNotFoundException("The licence server refused the connection: " + this.Endpoint.Address);
+        }
 
         public enum EndpointConfiguration {
             BasicHttpBinding_IService,

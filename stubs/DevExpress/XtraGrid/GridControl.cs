@@ -184,6 +184,12 @@ namespace DevExpress.XtraGrid
             if (mainView != null) mainView.RaiseDoubleClick(e);
         }
 
+        protected override void OnMouseUp(MouseEventArgs e)
+        {
+            base.OnMouseUp(e);
+            if (mainView != null) mainView.RaiseMouseUp(e);
+        }
+
         // Editing: a text box over the cell; its text is written back when the editor closes.
         internal bool IsEditing { get { return editor != null; } }
         internal void ShowEditor(int rowHandle, GridColumn column)

@@ -20,6 +20,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Raised when the grid control is double-clicked.</summary>
         public event EventHandler DoubleClick;
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
+        public event System.Windows.Forms.MouseEventHandler MouseUp;
+        protected internal void RaiseMouseUp(System.Windows.Forms.MouseEventArgs e) { MouseUp?.Invoke(this, e); }
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         /// <summary>Called by the grid when its data source or view changes.</summary>

@@ -144,8 +144,13 @@ namespace DevExpress.XtraGrid.Views.Base
             var e = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
             ValidateRow?.Invoke(this, e);
             if (!e.Valid) InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(rowHandle, e.Row, e.ErrorText));
+            else RowUpdated?.Invoke(this, new RowObjectEventArgs(rowHandle, e.Row));
             return e.Valid;
         }
+        /// <summary>Raised after a row passed ValidateRow.</summary>
+        public event RowObjectEventHandler RowUpdated;
+        /// <summary>Declared for handlers; the stand-in grid shows all rows and does not raise it.</summary>
+        public event RowFilterEventHandler CustomRowFilter;
         public event CancelEventHandler ShowingEditor;
         public event EventHandler ShownEditor;
         public event EventHandler HiddenEditor;
