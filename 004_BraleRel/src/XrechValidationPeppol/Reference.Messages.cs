@@ -4,6 +4,7 @@
 namespace CalneRio.XrechValidationPeppol {
 
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "http://peppol.helger.com/ws/documentvalidationservice/201701/")]
+    [System.Xml.Serialization.XmlRootAttribute("validateRequestInput", Namespace = "http://peppol.helger.com/ws/documentvalidationservice/201701/")]
     public partial class RequestType {
         public string VESID { get; set; }
         public string XML { get; set; }
@@ -11,6 +12,7 @@ namespace CalneRio.XrechValidationPeppol {
     }
 
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "http://peppol.helger.com/ws/documentvalidationservice/201701/")]
+    [System.Xml.Serialization.XmlRootAttribute("validateResponseOutput", Namespace = "http://peppol.helger.com/ws/documentvalidationservice/201701/")]
     public partial class ResponseType {
         [System.Xml.Serialization.XmlElementAttribute("Result")]
         public ValidationResultType[] Result { get; set; }
