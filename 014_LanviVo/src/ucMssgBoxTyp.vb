@@ -69,4 +69,8 @@ Public Enum ucMssgBoxTyp
     bbsJaNein = Sicher
     MsgboxYesNo = Sicher
     [ReadOnly] = Info
+    ''' <summary>
+    ''' Names 028_ObneZo passes: a yes/no question.
+    ''' </summary>
+    Warning_YesNo = Sicher
 End Enum

@@ -39,8 +39,8 @@ Partial Class F_Belege
     Friend WithEvents lcBelegArt As DevExpress.XtraEditors.LabelControl
     Friend WithEvents tsBelegArt As DevExpress.XtraEditors.ToggleSwitch
     Friend WithEvents uctZahlungsGrund As ObraBex.MidetorTextEdit
-    Friend WithEvents uchAdrZahlungsPartner As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchZahlart As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchAdrZahlungsPartner As ObraBex.WfpHelpEdit
+    Friend WithEvents uchZahlart As ObraBex.WfpHelpEdit
     Friend WithEvents gcAnfrage As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lcEurRechBetrag As DevExpress.XtraEditors.LabelControl
     Friend WithEvents ucnRechnungsBetrag As ObraBex.MidetorNumberEdit

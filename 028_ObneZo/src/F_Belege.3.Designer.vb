@@ -3,7 +3,7 @@ Partial Class F_Belege
 
     Friend WithEvents uchAuftrag_Kopf As ObraBex.WfpHelpEdit
     Friend WithEvents uchMaschinenbuch As ObraBex.WfpHelpEdit
-    Friend WithEvents ucnMenge As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnMenge As ObraBex.MidetorNumberEdit
     Friend WithEvents gcBetriebswirtschaft As DevExpress.XtraEditors.GroupControl
     Friend WithEvents uchErlosArt As ObraBex.WfpHelpEdit
     Friend WithEvents uchKostenTraeger As ObraBex.WfpHelpEdit
@@ -15,35 +15,35 @@ Partial Class F_Belege
     Friend WithEvents gcKosten_Erlos As DevExpress.XtraEditors.GroupControl
     Friend WithEvents lcEurKosten As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lcEurKostenAbrechnung As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ucnErlos As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnKostenArt As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnErlos As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnKostenArt As ObraBex.MidetorNumberEdit
     Friend WithEvents gcBelegKLR As DevExpress.XtraGrid.GridControl
     Friend WithEvents gvBelegKLR As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents ucrBemerkung As ObraBex.WfpRtfEdit
+    Friend WithEvents ucrBemerkung As ObraBex.MidetorRtfEdit
     Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
     Friend WithEvents gcMainBeleg As DevExpress.XtraEditors.GroupControl
     Friend WithEvents uchWarenkatalog As ObraBex.WfpHelpEdit
-    Friend WithEvents ucrBemerkungKLR As ObraBex.WfpRtfEdit
+    Friend WithEvents ucrBemerkungKLR As ObraBex.MidetorRtfEdit
     Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents ucnMengeKosten As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnMengeKosten As ObraBex.MidetorNumberEdit
     Friend WithEvents lcMengeErlos As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lcMengeKosten As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents ucnMengeErlos As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnMengeErlos As ObraBex.MidetorNumberEdit
     Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
     Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
     Friend WithEvents uchObrinoMassnahme As ObraBex.WfpHelpEdit
     Friend WithEvents bbiNeuUndKopie As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents gcAuftragFrei As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents ucnFreiNum3 As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum2 As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum1 As ObraBex.WfpNumberEdit
-    Friend WithEvents ucdFreiDatum3 As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum2 As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum1 As ObraBex.WfpDateEdit
-    Friend WithEvents uctFreiText3 As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText2 As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText1 As ObraBex.WfpTextEdit
+    Friend WithEvents ucnFreiNum3 As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum2 As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum1 As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucdFreiDatum3 As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum2 As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum1 As ObraBex.MidetorDateEdit
+    Friend WithEvents uctFreiText3 As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText2 As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText1 As ObraBex.MidetorTextEdit
     Friend WithEvents uchRelTable3 As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable2 As ObraBex.WfpHelpEdit
 End Class

@@ -20,7 +20,7 @@ Imports ValvaLia
 Imports ObraBex
 Imports ObraBex.MidetorRtfEdit
 Imports ObraBex.MidetorTextEdit
-Imports ObraBex.MidetorHelpEdit
+Imports ObraBex.WfpHelpEdit
 Imports MidetorLocCore.C_Loc
 Imports JaldeRio.C_GenNummer
 
@@ -31,10 +31,10 @@ Partial Public Class F_Belege
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents uchRelTable1 As ObraBex.MidetorHelpEdit
-    Friend WithEvents uccFreiBit3 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit2 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit1 As ObraBex.MidetorCheckEdit
+    Friend WithEvents uchRelTable1 As ObraBex.WfpHelpEdit
+    Friend WithEvents uccFreiBit3 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit2 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit1 As ObraBex.WfpCheckEdit
     Friend WithEvents xtcKopf As DevExpress.XtraTab.XtraTabControl
     Friend WithEvents xtpBemerkung As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
@@ -50,8 +50,8 @@ Partial Public Class F_Belege
     Friend WithEvents bbiDocLoschen As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents xscKopf As DevExpress.XtraEditors.XtraScrollableControl
     Friend WithEvents tsPreisEinh As DevExpress.XtraEditors.ToggleSwitch
-    Friend WithEvents uchMWST As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchEinheit As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchMWST As ObraBex.WfpHelpEdit
+    Friend WithEvents uchEinheit As ObraBex.WfpHelpEdit
 
     ''' <summary>
     ''' All state fields start at their type defaults (False, 0 or Nothing) when the form is

@@ -44,12 +44,12 @@ Partial Public Class F_StehProtokol
     Friend WithEvents gcStamm As DevExpress.XtraGrid.GridControl
     Friend WithEvents gvStamm As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents gcProtokolKopf As GroupControl
-    Friend WithEvents uctNummer As ObraBex.WfpTextEdit
-    Friend WithEvents ucdProtokoll As ObraBex.WfpDateEdit
-    Friend WithEvents ucnKorr_Faktor As ObraBex.WfpNumberEdit
+    Friend WithEvents uctNummer As ObraBex.MidetorTextEdit
+    Friend WithEvents ucdProtokoll As ObraBex.MidetorDateEdit
+    Friend WithEvents ucnKorr_Faktor As ObraBex.MidetorNumberEdit
     Friend WithEvents uchWuchsRegion As ObraBex.WfpHelpEdit
-    Friend WithEvents uctZusatzText As ObraBex.WfpTextEdit
+    Friend WithEvents uctZusatzText As ObraBex.MidetorTextEdit
     Friend WithEvents uchWaldbesitzer As ObraBex.WfpHelpEdit
-    Friend WithEvents ucrBemerkungIntern As ObraBex.WfpRtfEdit
+    Friend WithEvents ucrBemerkungIntern As ObraBex.MidetorRtfEdit
     Friend WithEvents gcZusatzStatistik As GroupControl
 End Class

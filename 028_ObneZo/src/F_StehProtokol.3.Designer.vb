@@ -20,14 +20,14 @@ Partial Class F_StehProtokol
     Friend WithEvents uchRelTable7 As ObraBex.WfpHelpEdit
     Friend WithEvents gcProtokol As DevExpress.XtraEditors.GroupControl
     Friend WithEvents uchStufe As ObraBex.WfpHelpEdit
-    Friend WithEvents uctParzelle As ObraBex.WfpTextEdit
+    Friend WithEvents uctParzelle As ObraBex.MidetorTextEdit
     Friend WithEvents uchKalamitat As ObraBex.WfpHelpEdit
     Friend WithEvents uchNA As ObraBex.WfpHelpEdit
-    Friend WithEvents ucnKubatur As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnStk As ObraBex.WfpNumberEdit
+    Friend WithEvents ucnKubatur As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnStk As ObraBex.MidetorNumberEdit
     Friend WithEvents uchHolzart As ObraBex.WfpHelpEdit
-    Friend WithEvents ucnBHD As ObraBex.WfpNumberEdit
-    Friend WithEvents ucrBemerkungExtern As ObraBex.WfpRtfEdit
+    Friend WithEvents ucnBHD As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucrBemerkungExtern As ObraBex.MidetorRtfEdit
     Friend WithEvents uchQuasator As ObraBex.WfpHelpEdit
     Friend WithEvents uchGemarkung As ObraBex.WfpHelpEdit
     Friend WithEvents uchBetriebsNr As ObraBex.WfpHelpEdit

@@ -12,21 +12,21 @@ Partial Public Class F_StehProtokol
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents uchProjekt As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchProjekt As ObraBex.WfpHelpEdit
     Friend WithEvents sccSpliter As DevExpress.XtraEditors.SplitContainerControl
     Friend WithEvents uctGeoLat As ObraBex.MidetorTextEdit
     Friend WithEvents uctGeoLong As ObraBex.MidetorTextEdit
     Friend WithEvents uctGeoPositionLong As ObraBex.MidetorTextEdit
     Friend WithEvents uctGeoPositionLat As ObraBex.MidetorTextEdit
     Friend WithEvents ucMap As ZenroRa.ucGMap
-    Friend WithEvents uchAuftragKopf As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchFWJ As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchACLorg As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchAuftragKopf As ObraBex.WfpHelpEdit
+    Friend WithEvents uchFWJ As ObraBex.WfpHelpEdit
+    Friend WithEvents uchACLorg As ObraBex.WfpHelpEdit
     Friend WithEvents bbiAusdruck As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents pmReport As DevExpress.XtraBars.PopupMenu
     Friend WithEvents bbiAlert As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents uchObrinoMassnahme As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchObrinoMassnahme As ObraBex.WfpHelpEdit
     Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
     Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
     Friend WithEvents xscKopf As DevExpress.XtraEditors.XtraScrollableControl

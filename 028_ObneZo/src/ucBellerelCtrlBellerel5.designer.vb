@@ -20,12 +20,12 @@ Partial Class ucBellerelCtrlBellerel5
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         gcForm = New DevExpress.XtraEditors.GroupControl()
-        uchObrinoMassnahme = New ObraBex.MidetorHelpEdit()
-        uchErlossGruppeBellerel = New ObraBex.MidetorHelpEdit()
-        uchBetriebsNrBellerel = New ObraBex.MidetorHelpEdit()
-        uchKostentragerBellerel = New ObraBex.MidetorHelpEdit()
-        uchProjektBellerel = New ObraBex.MidetorHelpEdit()
-        uchAuftrag_Kopf = New ObraBex.MidetorHelpEdit()
+        uchObrinoMassnahme = New ObraBex.WfpHelpEdit()
+        uchErlossGruppeBellerel = New ObraBex.WfpHelpEdit()
+        uchBetriebsNrBellerel = New ObraBex.WfpHelpEdit()
+        uchKostentragerBellerel = New ObraBex.WfpHelpEdit()
+        uchProjektBellerel = New ObraBex.WfpHelpEdit()
+        uchAuftrag_Kopf = New ObraBex.WfpHelpEdit()
         CType(gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         gcForm.SuspendLayout()
         SuspendLayout()
@@ -128,10 +128,10 @@ Partial Class ucBellerelCtrlBellerel5
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchKostentragerBellerel As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchProjektBellerel As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchAuftrag_Kopf As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchObrinoMassnahme As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchErlossGruppeBellerel As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchBetriebsNrBellerel As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchKostentragerBellerel As ObraBex.WfpHelpEdit
+    Friend WithEvents uchProjektBellerel As ObraBex.WfpHelpEdit
+    Friend WithEvents uchAuftrag_Kopf As ObraBex.WfpHelpEdit
+    Friend WithEvents uchObrinoMassnahme As ObraBex.WfpHelpEdit
+    Friend WithEvents uchErlossGruppeBellerel As ObraBex.WfpHelpEdit
+    Friend WithEvents uchBetriebsNrBellerel As ObraBex.WfpHelpEdit
 End Class

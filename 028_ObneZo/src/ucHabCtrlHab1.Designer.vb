@@ -20,15 +20,15 @@ Partial Class ucHabCtrlHab1
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         gcForm = New DevExpress.XtraEditors.GroupControl()
-        uchHabart = New ObraBex.MidetorHelpEdit()
+        uchHabart = New ObraBex.WfpHelpEdit()
         tsRindeProzent = New DevExpress.XtraEditors.ToggleSwitch()
-        uchErfassungsart = New ObraBex.MidetorHelpEdit()
+        uchErfassungsart = New ObraBex.WfpHelpEdit()
         tsStammNr = New DevExpress.XtraEditors.ToggleSwitch()
         ucnRindeWert = New ObraBex.MidetorNumberEdit()
-        uchRindenkennz = New ObraBex.MidetorHelpEdit()
+        uchRindenkennz = New ObraBex.WfpHelpEdit()
         uctErfassungsgruppe = New ObraBex.MidetorTextEdit()
-        uchKlst = New ObraBex.MidetorHelpEdit()
-        uchFarbe = New ObraBex.MidetorHelpEdit()
+        uchKlst = New ObraBex.WfpHelpEdit()
+        uchFarbe = New ObraBex.WfpHelpEdit()
         sbPolterEdit = New DevExpress.XtraEditors.SimpleButton()
         uctLosKopf = New ObraBex.MidetorTextEdit()
         sbLosEdit = New DevExpress.XtraEditors.SimpleButton()
@@ -211,15 +211,15 @@ Partial Class ucHabCtrlHab1
         ResumeLayout(False)
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchHabart As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchHabart As ObraBex.WfpHelpEdit
     Friend WithEvents tsRindeProzent As DevExpress.XtraEditors.ToggleSwitch
-    Friend WithEvents uchErfassungsart As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchErfassungsart As ObraBex.WfpHelpEdit
     Friend WithEvents tsStammNr As DevExpress.XtraEditors.ToggleSwitch
     Friend WithEvents ucnRindeWert As ObraBex.MidetorNumberEdit
-    Friend WithEvents uchRindenkennz As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchRindenkennz As ObraBex.WfpHelpEdit
     Friend WithEvents uctErfassungsgruppe As ObraBex.MidetorTextEdit
-    Friend WithEvents uchKlst As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchFarbe As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchKlst As ObraBex.WfpHelpEdit
+    Friend WithEvents uchFarbe As ObraBex.WfpHelpEdit
     Friend WithEvents sbPolterEdit As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents uctLosKopf As ObraBex.MidetorTextEdit
     Friend WithEvents sbLosEdit As DevExpress.XtraEditors.SimpleButton

@@ -21,16 +21,16 @@ Partial Class ucHabCtrlHab2
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ucHabCtrlHab2))
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uchStkl = New ObraBex.MidetorHelpEdit()
-        Me.uchGkl = New ObraBex.MidetorHelpEdit()
-        Me.uchHolzart = New ObraBex.MidetorHelpEdit()
-        Me.uchHolzsorte = New ObraBex.MidetorHelpEdit()
+        Me.uchStkl = New ObraBex.WfpHelpEdit()
+        Me.uchGkl = New ObraBex.WfpHelpEdit()
+        Me.uchHolzart = New ObraBex.WfpHelpEdit()
+        Me.uchHolzsorte = New ObraBex.WfpHelpEdit()
         Me.ucnWasserGehalt = New ObraBex.MidetorNumberEdit()
         Me.ucnTrocken = New ObraBex.MidetorNumberEdit()
         Me.ucnDm = New ObraBex.MidetorTextEdit()
         Me.tsUFakt = New DevExpress.XtraEditors.ToggleSwitch()
         Me.ucnUFakt = New ObraBex.MidetorNumberEdit()
-        Me.uchMe = New ObraBex.MidetorHelpEdit()
+        Me.uchMe = New ObraBex.WfpHelpEdit()
         Me.ucnKubatur = New ObraBex.MidetorNumberEdit()
         Me.ucnMenge = New ObraBex.MidetorNumberEdit()
         Me.ucnStk = New ObraBex.MidetorNumberEdit()
@@ -264,15 +264,15 @@ Partial Class ucHabCtrlHab2
     Friend WithEvents ucnDm As ObraBex.MidetorTextEdit
     Friend WithEvents tsUFakt As DevExpress.XtraEditors.ToggleSwitch
     Friend WithEvents ucnUFakt As ObraBex.MidetorNumberEdit
-    Friend WithEvents uchMe As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchMe As ObraBex.WfpHelpEdit
     Friend WithEvents ucnKubatur As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnMenge As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnStk As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnLaenge As ObraBex.MidetorNumberEdit
-    Friend WithEvents uchStkl As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchGkl As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchHolzart As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchHolzsorte As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchStkl As ObraBex.WfpHelpEdit
+    Friend WithEvents uchGkl As ObraBex.WfpHelpEdit
+    Friend WithEvents uchHolzart As ObraBex.WfpHelpEdit
+    Friend WithEvents uchHolzsorte As ObraBex.WfpHelpEdit
     Friend WithEvents lcMengeInfo As DevExpress.XtraEditors.LabelControl
     Friend WithEvents peMengeInfo As DevExpress.XtraEditors.PictureEdit
 

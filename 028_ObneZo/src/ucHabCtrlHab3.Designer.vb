@@ -20,13 +20,13 @@ Partial Class ucHabCtrlHab3
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.ucRTFBemerkungHab = New ObraBex.WfpRtfEdit()
-        Me.ucnSchale_Netto = New ObraBex.WfpNumberEdit()
-        Me.ucnSchale_Brutto = New ObraBex.WfpNumberEdit()
-        Me.ucnLKW_Tara = New ObraBex.WfpNumberEdit()
-        Me.ucnLKW_Brutto = New ObraBex.WfpNumberEdit()
-        Me.ucnZopfdurchmesser = New ObraBex.WfpNumberEdit()
-        Me.uctAbfOrtNameHAB = New ObraBex.WfpTextEdit()
+        Me.ucRTFBemerkungHab = New ObraBex.MidetorRtfEdit()
+        Me.ucnSchale_Netto = New ObraBex.MidetorNumberEdit()
+        Me.ucnSchale_Brutto = New ObraBex.MidetorNumberEdit()
+        Me.ucnLKW_Tara = New ObraBex.MidetorNumberEdit()
+        Me.ucnLKW_Brutto = New ObraBex.MidetorNumberEdit()
+        Me.ucnZopfdurchmesser = New ObraBex.MidetorNumberEdit()
+        Me.uctAbfOrtNameHAB = New ObraBex.MidetorTextEdit()
         Me.uchGemarkung = New ObraBex.WfpHelpEdit()
         Me.uchQuasator = New ObraBex.WfpHelpEdit()
         Me.uchKalamitat = New ObraBex.WfpHelpEdit()
@@ -169,15 +169,15 @@ Partial Class ucHabCtrlHab3
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uctAbfOrtNameHAB As ObraBex.WfpTextEdit
+    Friend WithEvents uctAbfOrtNameHAB As ObraBex.MidetorTextEdit
     Friend WithEvents uchGemarkung As ObraBex.WfpHelpEdit
     Friend WithEvents uchQuasator As ObraBex.WfpHelpEdit
     Friend WithEvents uchKalamitat As ObraBex.WfpHelpEdit
     Friend WithEvents uchNA As ObraBex.WfpHelpEdit
-    Friend WithEvents ucnZopfdurchmesser As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnSchale_Netto As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnSchale_Brutto As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnLKW_Tara As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnLKW_Brutto As ObraBex.WfpNumberEdit
-    Friend WithEvents ucRTFBemerkungHab As ObraBex.WfpRtfEdit
+    Friend WithEvents ucnZopfdurchmesser As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnSchale_Netto As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnSchale_Brutto As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnLKW_Tara As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnLKW_Brutto As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucRTFBemerkungHab As ObraBex.MidetorRtfEdit
 End Class

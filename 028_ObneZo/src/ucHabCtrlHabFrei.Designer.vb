@@ -20,11 +20,11 @@ Partial Class ucHabCtrlHabFrei
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uccFreiBit5Hab = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit4Hab = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit3Hab = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit2Hab = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit1Hab = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit5Hab = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit4Hab = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit3Hab = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit2Hab = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit1Hab = New ObraBex.WfpCheckEdit()
         Me.ucnFreiNum5Hab = New ObraBex.MidetorNumberEdit()
         Me.ucnFreiNum4Hab = New ObraBex.MidetorNumberEdit()
         Me.ucnFreiNum3Hab = New ObraBex.MidetorNumberEdit()
@@ -214,11 +214,11 @@ Partial Class ucHabCtrlHabFrei
 
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uccFreiBit5Hab As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit4Hab As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit3Hab As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit2Hab As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit1Hab As ObraBex.MidetorCheckEdit
+    Friend WithEvents uccFreiBit5Hab As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit4Hab As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit3Hab As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit2Hab As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit1Hab As ObraBex.WfpCheckEdit
     Friend WithEvents ucnFreiNum5Hab As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum4Hab As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum3Hab As ObraBex.MidetorNumberEdit

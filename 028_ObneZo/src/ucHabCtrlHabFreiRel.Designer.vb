@@ -20,11 +20,11 @@ Partial Class ucHabCtrlHabFreiRel
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uctFreiText5Hab = New ObraBex.WfpTextEdit()
-        Me.uctFreiText4Hab = New ObraBex.WfpTextEdit()
-        Me.uctFreiText3Hab = New ObraBex.WfpTextEdit()
-        Me.uctFreiText2Hab = New ObraBex.WfpTextEdit()
-        Me.uctFreiText1Hab = New ObraBex.WfpTextEdit()
+        Me.uctFreiText5Hab = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText4Hab = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText3Hab = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText2Hab = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText1Hab = New ObraBex.MidetorTextEdit()
         Me.uchRelTable5Hab = New ObraBex.WfpHelpEdit()
         Me.uchRelTable4Hab = New ObraBex.WfpHelpEdit()
         Me.uchRelTable3Hab = New ObraBex.WfpHelpEdit()
@@ -160,11 +160,11 @@ Partial Class ucHabCtrlHabFreiRel
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uctFreiText5Hab As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText4Hab As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText3Hab As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText2Hab As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText1Hab As ObraBex.WfpTextEdit
+    Friend WithEvents uctFreiText5Hab As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText4Hab As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText3Hab As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText2Hab As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText1Hab As ObraBex.MidetorTextEdit
     Friend WithEvents uchRelTable5Hab As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable4Hab As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable3Hab As ObraBex.WfpHelpEdit

@@ -20,18 +20,18 @@ Partial Class ucHabCtrlKopf
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcHABKopf = New DevExpress.XtraEditors.GroupControl()
-        Me.ucrBemerkungIntern = New ObraBex.WfpRtfEdit()
-        Me.ucdHab = New ObraBex.WfpDateEdit()
+        Me.ucrBemerkungIntern = New ObraBex.MidetorRtfEdit()
+        Me.ucdHab = New ObraBex.MidetorDateEdit()
         Me.uchACL = New ObraBex.WfpHelpEdit()
-        Me.ucdDU = New ObraBex.WfpDateEdit()
-        Me.uctName = New ObraBex.WfpTextEdit()
+        Me.ucdDU = New ObraBex.MidetorDateEdit()
+        Me.uctName = New ObraBex.MidetorTextEdit()
         Me.uchFWJ = New ObraBex.WfpHelpEdit()
         Me.gcHABKopfDef = New DevExpress.XtraEditors.GroupControl()
         Me.uchVertrag = New ObraBex.WfpHelpEdit()
-        Me.uctAbfOrtName = New ObraBex.WfpTextEdit()
+        Me.uctAbfOrtName = New ObraBex.MidetorTextEdit()
         Me.uchObjekt = New ObraBex.WfpHelpEdit()
         Me.uchProjekt = New ObraBex.WfpHelpEdit()
-        Me.uctLagerort = New ObraBex.WfpTextEdit()
+        Me.uctLagerort = New ObraBex.MidetorTextEdit()
         Me.uchLieferartEk = New ObraBex.WfpHelpEdit()
         Me.uchAbfuhr = New ObraBex.WfpHelpEdit()
         Me.uchRueckeart = New ObraBex.WfpHelpEdit()
@@ -39,13 +39,13 @@ Partial Class ucHabCtrlKopf
         Me.uchZugangsart = New ObraBex.WfpHelpEdit()
         Me.uchLieferartVk = New ObraBex.WfpHelpEdit()
         Me.uchWaldbesitzer = New ObraBex.WfpHelpEdit()
-        Me.ucrBemerkung = New ObraBex.WfpRtfEdit()
-        Me.ucdDatumAbgeschl = New ObraBex.WfpDateEdit()
-        Me.uctAbgeschlName = New ObraBex.WfpTextEdit()
-        Me.ucdDatumGesperrt = New ObraBex.WfpDateEdit()
-        Me.uctGesperrtName = New ObraBex.WfpTextEdit()
-        Me.uctFreigabeName = New ObraBex.WfpTextEdit()
-        Me.ucdDatumFreigabe = New ObraBex.WfpDateEdit()
+        Me.ucrBemerkung = New ObraBex.MidetorRtfEdit()
+        Me.ucdDatumAbgeschl = New ObraBex.MidetorDateEdit()
+        Me.uctAbgeschlName = New ObraBex.MidetorTextEdit()
+        Me.ucdDatumGesperrt = New ObraBex.MidetorDateEdit()
+        Me.uctGesperrtName = New ObraBex.MidetorTextEdit()
+        Me.uctFreigabeName = New ObraBex.MidetorTextEdit()
+        Me.ucdDatumFreigabe = New ObraBex.MidetorDateEdit()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
         Me.gcHabKopfSys = New DevExpress.XtraEditors.GroupControl()
         CType(Me.gcHABKopf, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -385,32 +385,32 @@ Partial Class ucHabCtrlKopf
 
     End Sub
     Friend WithEvents gcHABKopf As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents ucrBemerkungIntern As ObraBex.WfpRtfEdit
-    Friend WithEvents ucdHab As ObraBex.WfpDateEdit
+    Friend WithEvents ucrBemerkungIntern As ObraBex.MidetorRtfEdit
+    Friend WithEvents ucdHab As ObraBex.MidetorDateEdit
     Friend WithEvents uchACL As ObraBex.WfpHelpEdit
-    Friend WithEvents ucdDU As ObraBex.WfpDateEdit
-    Friend WithEvents uctName As ObraBex.WfpTextEdit
+    Friend WithEvents ucdDU As ObraBex.MidetorDateEdit
+    Friend WithEvents uctName As ObraBex.MidetorTextEdit
     Friend WithEvents uchFWJ As ObraBex.WfpHelpEdit
     Friend WithEvents gcHABKopfDef As DevExpress.XtraEditors.GroupControl
     Friend WithEvents uchVertrag As ObraBex.WfpHelpEdit
-    Friend WithEvents ucdDatumAbgeschl As ObraBex.WfpDateEdit
-    Friend WithEvents uctAbgeschlName As ObraBex.WfpTextEdit
-    Friend WithEvents uctAbfOrtName As ObraBex.WfpTextEdit
+    Friend WithEvents ucdDatumAbgeschl As ObraBex.MidetorDateEdit
+    Friend WithEvents uctAbgeschlName As ObraBex.MidetorTextEdit
+    Friend WithEvents uctAbfOrtName As ObraBex.MidetorTextEdit
     Friend WithEvents uchObjekt As ObraBex.WfpHelpEdit
     Friend WithEvents uchProjekt As ObraBex.WfpHelpEdit
-    Friend WithEvents uctLagerort As ObraBex.WfpTextEdit
-    Friend WithEvents ucdDatumGesperrt As ObraBex.WfpDateEdit
+    Friend WithEvents uctLagerort As ObraBex.MidetorTextEdit
+    Friend WithEvents ucdDatumGesperrt As ObraBex.MidetorDateEdit
     Friend WithEvents uchLieferartEk As ObraBex.WfpHelpEdit
-    Friend WithEvents uctGesperrtName As ObraBex.WfpTextEdit
+    Friend WithEvents uctGesperrtName As ObraBex.MidetorTextEdit
     Friend WithEvents uchAbfuhr As ObraBex.WfpHelpEdit
-    Friend WithEvents uctFreigabeName As ObraBex.WfpTextEdit
+    Friend WithEvents uctFreigabeName As ObraBex.MidetorTextEdit
     Friend WithEvents uchRueckeart As ObraBex.WfpHelpEdit
     Friend WithEvents uchEinschlagsart As ObraBex.WfpHelpEdit
     Friend WithEvents uchZugangsart As ObraBex.WfpHelpEdit
     Friend WithEvents uchLieferartVk As ObraBex.WfpHelpEdit
     Friend WithEvents uchWaldbesitzer As ObraBex.WfpHelpEdit
-    Friend WithEvents ucrBemerkung As ObraBex.WfpRtfEdit
-    Friend WithEvents ucdDatumFreigabe As ObraBex.WfpDateEdit
+    Friend WithEvents ucrBemerkung As ObraBex.MidetorRtfEdit
+    Friend WithEvents ucdDatumFreigabe As ObraBex.MidetorDateEdit
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
     Friend WithEvents gcHabKopfSys As DevExpress.XtraEditors.GroupControl
 End Class

@@ -20,15 +20,15 @@ Partial Class ucHabCtrlKopf1
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.ucrBemerkung = New ObraBex.WfpRtfEdit()
-        Me.ucrBemerkungIntern = New ObraBex.WfpRtfEdit()
+        Me.ucrBemerkung = New ObraBex.MidetorRtfEdit()
+        Me.ucrBemerkungIntern = New ObraBex.MidetorRtfEdit()
         Me.uchACL = New ObraBex.WfpHelpEdit()
         Me.uchVertrag = New ObraBex.WfpHelpEdit()
         Me.uchWaldbesitzer = New ObraBex.WfpHelpEdit()
         Me.uchFWJ = New ObraBex.WfpHelpEdit()
-        Me.ucdDU = New ObraBex.WfpDateEdit()
-        Me.ucdHab = New ObraBex.WfpDateEdit()
-        Me.uctName = New ObraBex.WfpTextEdit()
+        Me.ucdDU = New ObraBex.MidetorDateEdit()
+        Me.ucdHab = New ObraBex.MidetorDateEdit()
+        Me.uctName = New ObraBex.MidetorTextEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -147,15 +147,15 @@ Partial Class ucHabCtrlKopf1
 
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uctName As ObraBex.WfpTextEdit
-    Friend WithEvents ucdHab As ObraBex.WfpDateEdit
-    Friend WithEvents ucdDU As ObraBex.WfpDateEdit
+    Friend WithEvents uctName As ObraBex.MidetorTextEdit
+    Friend WithEvents ucdHab As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdDU As ObraBex.MidetorDateEdit
     Friend WithEvents uchFWJ As ObraBex.WfpHelpEdit
     Friend WithEvents uchWaldbesitzer As ObraBex.WfpHelpEdit
     Friend WithEvents uchVertrag As ObraBex.WfpHelpEdit
     Friend WithEvents uchACL As ObraBex.WfpHelpEdit
-    Friend WithEvents ucrBemerkungIntern As ObraBex.WfpRtfEdit
-    Friend WithEvents ucrBemerkung As ObraBex.WfpRtfEdit
+    Friend WithEvents ucrBemerkungIntern As ObraBex.MidetorRtfEdit
+    Friend WithEvents ucrBemerkung As ObraBex.MidetorRtfEdit
 
 End Class
 
@@ -190,8 +190,8 @@ Partial Class ucHabCtrlKopf2
         Me.uchLieferartVk = New ObraBex.WfpHelpEdit()
         Me.uchObjekt = New ObraBex.WfpHelpEdit()
         Me.uchProjekt = New ObraBex.WfpHelpEdit()
-        Me.uctLagerort = New ObraBex.WfpTextEdit()
-        Me.uctAbfOrtName = New ObraBex.WfpTextEdit()
+        Me.uctLagerort = New ObraBex.MidetorTextEdit()
+        Me.uctAbfOrtName = New ObraBex.MidetorTextEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -322,8 +322,8 @@ Partial Class ucHabCtrlKopf2
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uctAbfOrtName As ObraBex.WfpTextEdit
-    Friend WithEvents uctLagerort As ObraBex.WfpTextEdit
+    Friend WithEvents uctAbfOrtName As ObraBex.MidetorTextEdit
+    Friend WithEvents uctLagerort As ObraBex.MidetorTextEdit
     Friend WithEvents uchObjekt As ObraBex.WfpHelpEdit
     Friend WithEvents uchProjekt As ObraBex.WfpHelpEdit
     Friend WithEvents uchLieferartEk As ObraBex.WfpHelpEdit

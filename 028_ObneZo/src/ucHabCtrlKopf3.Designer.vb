@@ -20,16 +20,16 @@ Partial Class ucHabCtrlKopf3
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.ucdDatumAbgeschl = New ObraBex.WfpDateEdit()
-        Me.uctAbgeschlName = New ObraBex.WfpTextEdit()
-        Me.ucdDatum = New ObraBex.WfpDateEdit()
-        Me.ucdDatumAnderun = New ObraBex.WfpDateEdit()
-        Me.uctUserCreate = New ObraBex.WfpTextEdit()
-        Me.uctUserAnderung = New ObraBex.WfpTextEdit()
-        Me.ucdDatumFreigabe = New ObraBex.WfpDateEdit()
-        Me.ucdDatumGesperrt = New ObraBex.WfpDateEdit()
-        Me.uctFreigabeName = New ObraBex.WfpTextEdit()
-        Me.uctGesperrtName = New ObraBex.WfpTextEdit()
+        Me.ucdDatumAbgeschl = New ObraBex.MidetorDateEdit()
+        Me.uctAbgeschlName = New ObraBex.MidetorTextEdit()
+        Me.ucdDatum = New ObraBex.MidetorDateEdit()
+        Me.ucdDatumAnderun = New ObraBex.MidetorDateEdit()
+        Me.uctUserCreate = New ObraBex.MidetorTextEdit()
+        Me.uctUserAnderung = New ObraBex.MidetorTextEdit()
+        Me.ucdDatumFreigabe = New ObraBex.MidetorDateEdit()
+        Me.ucdDatumGesperrt = New ObraBex.MidetorDateEdit()
+        Me.uctFreigabeName = New ObraBex.MidetorTextEdit()
+        Me.uctGesperrtName = New ObraBex.MidetorTextEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -179,15 +179,15 @@ Partial Class ucHabCtrlKopf3
 
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents ucdDatum As ObraBex.WfpDateEdit
-    Friend WithEvents ucdDatumAnderun As ObraBex.WfpDateEdit
-    Friend WithEvents uctUserCreate As ObraBex.WfpTextEdit
-    Friend WithEvents uctUserAnderung As ObraBex.WfpTextEdit
-    Friend WithEvents ucdDatumFreigabe As ObraBex.WfpDateEdit
-    Friend WithEvents ucdDatumGesperrt As ObraBex.WfpDateEdit
-    Friend WithEvents uctFreigabeName As ObraBex.WfpTextEdit
-    Friend WithEvents uctGesperrtName As ObraBex.WfpTextEdit
-    Friend WithEvents uctAbgeschlName As ObraBex.WfpTextEdit
-    Friend WithEvents ucdDatumAbgeschl As ObraBex.WfpDateEdit
+    Friend WithEvents ucdDatum As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdDatumAnderun As ObraBex.MidetorDateEdit
+    Friend WithEvents uctUserCreate As ObraBex.MidetorTextEdit
+    Friend WithEvents uctUserAnderung As ObraBex.MidetorTextEdit
+    Friend WithEvents ucdDatumFreigabe As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdDatumGesperrt As ObraBex.MidetorDateEdit
+    Friend WithEvents uctFreigabeName As ObraBex.MidetorTextEdit
+    Friend WithEvents uctGesperrtName As ObraBex.MidetorTextEdit
+    Friend WithEvents uctAbgeschlName As ObraBex.MidetorTextEdit
+    Friend WithEvents ucdDatumAbgeschl As ObraBex.MidetorDateEdit
 
 End Class

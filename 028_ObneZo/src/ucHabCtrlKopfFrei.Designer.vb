@@ -20,14 +20,14 @@ Partial Class ucHabCtrlKopfFrei
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uccFreiBit5 = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit4 = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit5 = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit4 = New ObraBex.WfpCheckEdit()
         Me.ucdFreiDatum1 = New ObraBex.MidetorDateEdit()
-        Me.uccFreiBit3 = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit3 = New ObraBex.WfpCheckEdit()
         Me.ucdFreiDatum2 = New ObraBex.MidetorDateEdit()
-        Me.uccFreiBit2 = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit2 = New ObraBex.WfpCheckEdit()
         Me.ucdFreiDatum3 = New ObraBex.MidetorDateEdit()
-        Me.uccFreiBit1 = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit1 = New ObraBex.WfpCheckEdit()
         Me.ucdFreiDatum4 = New ObraBex.MidetorDateEdit()
         Me.ucnFreiNum5 = New ObraBex.MidetorNumberEdit()
         Me.ucdFreiDatum5 = New ObraBex.MidetorDateEdit()
@@ -214,11 +214,11 @@ Partial Class ucHabCtrlKopfFrei
 
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uccFreiBit5 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit4 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit3 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit2 As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit1 As ObraBex.MidetorCheckEdit
+    Friend WithEvents uccFreiBit5 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit4 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit3 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit2 As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit1 As ObraBex.WfpCheckEdit
     Friend WithEvents ucnFreiNum5 As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum4 As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum3 As ObraBex.MidetorNumberEdit

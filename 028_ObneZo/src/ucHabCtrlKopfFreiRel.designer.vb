@@ -25,11 +25,11 @@ Partial Class ucHabCtrlKopfFreiRel
         Me.uctFreiText3 = New ObraBex.MidetorTextEdit()
         Me.uctFreiText2 = New ObraBex.MidetorTextEdit()
         Me.uctFreiText1 = New ObraBex.MidetorTextEdit()
-        Me.uchRelTable5 = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable4 = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable3 = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable2 = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable1 = New ObraBex.MidetorHelpEdit()
+        Me.uchRelTable5 = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable4 = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable3 = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable2 = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable1 = New ObraBex.WfpHelpEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -160,11 +160,11 @@ Partial Class ucHabCtrlKopfFreiRel
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchRelTable3 As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable2 As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable1 As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable5 As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable4 As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchRelTable3 As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable2 As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable1 As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable5 As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable4 As ObraBex.WfpHelpEdit
     Friend WithEvents uctFreiText5 As ObraBex.MidetorTextEdit
     Friend WithEvents uctFreiText4 As ObraBex.MidetorTextEdit
     Friend WithEvents uctFreiText3 As ObraBex.MidetorTextEdit

@@ -23,10 +23,10 @@ Partial Class ucHabCtrlLos1
         Me.uctLagerortLos = New ObraBex.MidetorTextEdit()
         Me.ucrBemerkungLos = New ObraBex.MidetorRtfEdit()
         Me.uctAbfOrtNameLos = New ObraBex.MidetorTextEdit()
-        Me.uchObjektLos = New ObraBex.MidetorHelpEdit()
-        Me.uchProjektLos = New ObraBex.MidetorHelpEdit()
-        Me.uchVertragLos = New ObraBex.MidetorHelpEdit()
-        Me.uchWaldbesitzerLos = New ObraBex.MidetorHelpEdit()
+        Me.uchObjektLos = New ObraBex.WfpHelpEdit()
+        Me.uchProjektLos = New ObraBex.WfpHelpEdit()
+        Me.uchVertragLos = New ObraBex.WfpHelpEdit()
+        Me.uchWaldbesitzerLos = New ObraBex.WfpHelpEdit()
         Me.ucdLos = New ObraBex.MidetorDateEdit()
         Me.uctLosNr = New ObraBex.MidetorTextEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -154,10 +154,10 @@ Partial Class ucHabCtrlLos1
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
     Friend WithEvents uctLosNr As ObraBex.MidetorTextEdit
     Friend WithEvents ucdLos As ObraBex.MidetorDateEdit
-    Friend WithEvents uchWaldbesitzerLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchVertragLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchProjektLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchObjektLos As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchWaldbesitzerLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchVertragLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchProjektLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchObjektLos As ObraBex.WfpHelpEdit
     Friend WithEvents uctAbfOrtNameLos As ObraBex.MidetorTextEdit
     Friend WithEvents ucrBemerkungLos As ObraBex.MidetorRtfEdit
     Friend WithEvents uctLagerortLos As ObraBex.MidetorTextEdit

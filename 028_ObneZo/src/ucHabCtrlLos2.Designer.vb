@@ -20,12 +20,12 @@ Partial Class ucHabCtrlLos2
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uchAbfuhrLos = New ObraBex.MidetorHelpEdit()
-        Me.uchRueckeartLos = New ObraBex.MidetorHelpEdit()
-        Me.uchEinschlagsartLos = New ObraBex.MidetorHelpEdit()
-        Me.uchLieferartEkLos = New ObraBex.MidetorHelpEdit()
-        Me.uchZugangsartLos = New ObraBex.MidetorHelpEdit()
-        Me.uchLieferartVkLos = New ObraBex.MidetorHelpEdit()
+        Me.uchAbfuhrLos = New ObraBex.WfpHelpEdit()
+        Me.uchRueckeartLos = New ObraBex.WfpHelpEdit()
+        Me.uchEinschlagsartLos = New ObraBex.WfpHelpEdit()
+        Me.uchLieferartEkLos = New ObraBex.WfpHelpEdit()
+        Me.uchZugangsartLos = New ObraBex.WfpHelpEdit()
+        Me.uchLieferartVkLos = New ObraBex.WfpHelpEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -116,10 +116,10 @@ Partial Class ucHabCtrlLos2
     End Sub
 
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchLieferartEkLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchZugangsartLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchLieferartVkLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchAbfuhrLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRueckeartLos As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchEinschlagsartLos As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchLieferartEkLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchZugangsartLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchLieferartVkLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchAbfuhrLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRueckeartLos As ObraBex.WfpHelpEdit
+    Friend WithEvents uchEinschlagsartLos As ObraBex.WfpHelpEdit
 End Class

@@ -20,11 +20,11 @@ Partial Class ucHabCtrlLosFrei
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.gcForm = New DevExpress.XtraEditors.GroupControl()
-        Me.uccFreiBit5Los = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit4Los = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit3Los = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit2Los = New ObraBex.MidetorCheckEdit()
-        Me.uccFreiBit1Los = New ObraBex.MidetorCheckEdit()
+        Me.uccFreiBit5Los = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit4Los = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit3Los = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit2Los = New ObraBex.WfpCheckEdit()
+        Me.uccFreiBit1Los = New ObraBex.WfpCheckEdit()
         Me.ucnFreiNum5Los = New ObraBex.MidetorNumberEdit()
         Me.ucnFreiNum4Los = New ObraBex.MidetorNumberEdit()
         Me.ucnFreiNum3Los = New ObraBex.MidetorNumberEdit()
@@ -225,10 +225,10 @@ Partial Class ucHabCtrlLosFrei
     Friend WithEvents ucnFreiNum3Los As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum2Los As ObraBex.MidetorNumberEdit
     Friend WithEvents ucnFreiNum1Los As ObraBex.MidetorNumberEdit
-    Friend WithEvents uccFreiBit5Los As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit4Los As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit3Los As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit2Los As ObraBex.MidetorCheckEdit
-    Friend WithEvents uccFreiBit1Los As ObraBex.MidetorCheckEdit
+    Friend WithEvents uccFreiBit5Los As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit4Los As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit3Los As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit2Los As ObraBex.WfpCheckEdit
+    Friend WithEvents uccFreiBit1Los As ObraBex.WfpCheckEdit
 
 End Class

@@ -25,11 +25,11 @@ Partial Class ucHabCtrlLosFreiRel
         Me.uctFreiText3Los = New ObraBex.MidetorTextEdit()
         Me.uctFreiText2Los = New ObraBex.MidetorTextEdit()
         Me.uctFreiText1Los = New ObraBex.MidetorTextEdit()
-        Me.uchRelTable5Los = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable4Los = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable3Los = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable2Los = New ObraBex.MidetorHelpEdit()
-        Me.uchRelTable1Los = New ObraBex.MidetorHelpEdit()
+        Me.uchRelTable5Los = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable4Los = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable3Los = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable2Los = New ObraBex.WfpHelpEdit()
+        Me.uchRelTable1Los = New ObraBex.WfpHelpEdit()
         CType(Me.gcForm, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcForm.SuspendLayout()
         Me.SuspendLayout()
@@ -159,11 +159,11 @@ Partial Class ucHabCtrlLosFreiRel
 
     End Sub
     Friend WithEvents gcForm As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchRelTable3Los As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable2Los As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable1Los As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable5Los As ObraBex.MidetorHelpEdit
-    Friend WithEvents uchRelTable4Los As ObraBex.MidetorHelpEdit
+    Friend WithEvents uchRelTable3Los As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable2Los As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable1Los As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable5Los As ObraBex.WfpHelpEdit
+    Friend WithEvents uchRelTable4Los As ObraBex.WfpHelpEdit
     Friend WithEvents uctFreiText5Los As ObraBex.MidetorTextEdit
     Friend WithEvents uctFreiText4Los As ObraBex.MidetorTextEdit
     Friend WithEvents uctFreiText3Los As ObraBex.MidetorTextEdit

@@ -293,5 +293,5 @@ Partial Class ucHabHDS
     Friend WithEvents gr5 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents gr6 As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents groupFlow As DevExpress.XtraLayout.LayoutControlGroup
-    Private WithEvents uchHabart As ObraBex.MidetorHelpEdit
+    Private WithEvents uchHabart As ObraBex.WfpHelpEdit
 End Class

@@ -34,17 +34,17 @@ Public Class ucHabKopf
 
     Private frmParameter As C_HabFormParameter
 
-    Private WithEvents uctName As ObraBex.WfpTextEdit
-    Private WithEvents ucdHab As ObraBex.WfpDateEdit
-    Private WithEvents ucdDU As ObraBex.WfpDateEdit
+    Private WithEvents uctName As ObraBex.MidetorTextEdit
+    Private WithEvents ucdHab As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDU As ObraBex.MidetorDateEdit
     Private WithEvents uchFWJ As ObraBex.WfpHelpEdit
     Private WithEvents uchWaldbesitzer As ObraBex.WfpHelpEdit
     Private WithEvents uchVertrag As ObraBex.WfpHelpEdit
     Private WithEvents uchACL As ObraBex.WfpHelpEdit
-    Private WithEvents ucrBemerkungIntern As ObraBex.WfpRtfEdit
-    Private WithEvents ucrBemerkung As ObraBex.WfpRtfEdit
-    Private WithEvents uctAbfOrtName As ObraBex.WfpTextEdit
-    Private WithEvents uctLagerort As ObraBex.WfpTextEdit
+    Private WithEvents ucrBemerkungIntern As ObraBex.MidetorRtfEdit
+    Private WithEvents ucrBemerkung As ObraBex.MidetorRtfEdit
+    Private WithEvents uctAbfOrtName As ObraBex.MidetorTextEdit
+    Private WithEvents uctLagerort As ObraBex.MidetorTextEdit
     Private WithEvents uchObjekt As ObraBex.WfpHelpEdit
     Private WithEvents uchProjekt As ObraBex.WfpHelpEdit
     Private WithEvents uchLieferartEk As ObraBex.WfpHelpEdit
@@ -53,41 +53,41 @@ Public Class ucHabKopf
     Private WithEvents uchEinschlagsart As ObraBex.WfpHelpEdit
     Private WithEvents uchZugangsart As ObraBex.WfpHelpEdit
     Private WithEvents uchLieferartVk As ObraBex.WfpHelpEdit
-    Private WithEvents ucdDatum As ObraBex.WfpDateEdit
-    Private WithEvents ucdDatumAnderun As ObraBex.WfpDateEdit
-    Private WithEvents uctUserCreate As ObraBex.WfpTextEdit
-    Private WithEvents uctUserAnderung As ObraBex.WfpTextEdit
-    Private WithEvents ucdDatumFreigabe As ObraBex.WfpDateEdit
-    Private WithEvents ucdDatumGesperrt As ObraBex.WfpDateEdit
-    Private WithEvents uctFreigabeName As ObraBex.WfpTextEdit
-    Private WithEvents uctGesperrtName As ObraBex.WfpTextEdit
-    Private WithEvents uctAbgeschlName As ObraBex.WfpTextEdit
-    Private WithEvents ucdDatumAbgeschl As ObraBex.WfpDateEdit
+    Private WithEvents ucdDatum As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDatumAnderun As ObraBex.MidetorDateEdit
+    Private WithEvents uctUserCreate As ObraBex.MidetorTextEdit
+    Private WithEvents uctUserAnderung As ObraBex.MidetorTextEdit
+    Private WithEvents ucdDatumFreigabe As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDatumGesperrt As ObraBex.MidetorDateEdit
+    Private WithEvents uctFreigabeName As ObraBex.MidetorTextEdit
+    Private WithEvents uctGesperrtName As ObraBex.MidetorTextEdit
+    Private WithEvents uctAbgeschlName As ObraBex.MidetorTextEdit
+    Private WithEvents ucdDatumAbgeschl As ObraBex.MidetorDateEdit
     Private WithEvents uccFreiBit5 As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit4 As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit3 As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit2 As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit1 As ObraBex.WfpCheckEdit
-    Private WithEvents ucnFreiNum5 As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum4 As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum3 As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum2 As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum1 As ObraBex.WfpNumberEdit
-    Private WithEvents ucdFreiDatum5 As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum4 As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum3 As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum2 As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum1 As ObraBex.WfpDateEdit
+    Private WithEvents ucnFreiNum5 As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum4 As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum3 As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum2 As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum1 As ObraBex.MidetorNumberEdit
+    Private WithEvents ucdFreiDatum5 As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum4 As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum3 As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum2 As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum1 As ObraBex.MidetorDateEdit
     Private WithEvents uchRelTable3 As ObraBex.WfpHelpEdit
     Private WithEvents uchRelTable2 As ObraBex.WfpHelpEdit
     Private WithEvents uchRelTable1 As ObraBex.WfpHelpEdit
     Private WithEvents uchRelTable5 As ObraBex.WfpHelpEdit
     Private WithEvents uchRelTable4 As ObraBex.WfpHelpEdit
-    Private WithEvents uctFreiText5 As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText4 As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText3 As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText2 As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText1 As ObraBex.WfpTextEdit
+    Private WithEvents uctFreiText5 As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText4 As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText3 As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText2 As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText1 As ObraBex.MidetorTextEdit
 
     Public Sub New(ByVal pfrmParameter As C_HabFormParameter)
         Me.New()

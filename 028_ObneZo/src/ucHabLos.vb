@@ -11,15 +11,15 @@ Public Class ucHabLos
     Implements ObneZo.IHabTabControls
 #Region "User Controls"
 #Region "Losdaten"
-    Private WithEvents uctLosNr As ObraBex.WfpTextEdit
-    Private WithEvents ucdLos As ObraBex.WfpDateEdit
+    Private WithEvents uctLosNr As ObraBex.MidetorTextEdit
+    Private WithEvents ucdLos As ObraBex.MidetorDateEdit
     Private WithEvents uchWaldbesitzerLos As ObraBex.WfpHelpEdit
     Private WithEvents uchVertragLos As ObraBex.WfpHelpEdit
     Private WithEvents uchProjektLos As ObraBex.WfpHelpEdit
     Private WithEvents uchObjektLos As ObraBex.WfpHelpEdit
-    Private WithEvents uctAbfOrtNameLos As ObraBex.WfpTextEdit
-    Private WithEvents ucrBemerkungLos As ObraBex.WfpRtfEdit
-    Private WithEvents uctLagerortLos As ObraBex.WfpTextEdit
+    Private WithEvents uctAbfOrtNameLos As ObraBex.MidetorTextEdit
+    Private WithEvents ucrBemerkungLos As ObraBex.MidetorRtfEdit
+    Private WithEvents uctLagerortLos As ObraBex.MidetorTextEdit
 #End Region
 #Region "Konditionen"
     Private WithEvents uchLieferartEkLos As ObraBex.WfpHelpEdit
@@ -30,26 +30,26 @@ Public Class ucHabLos
     Private WithEvents uchEinschlagsartLos As ObraBex.WfpHelpEdit
 #End Region
 #Region "Verfügung"
-    Private WithEvents uctFreigabeNameLos As ObraBex.WfpTextEdit
-    Private WithEvents uctGesperrtNameLos As ObraBex.WfpTextEdit
-    Private WithEvents ucdDatumFreigabeLos As ObraBex.WfpDateEdit
-    Private WithEvents ucdDatumGesperrtLos As ObraBex.WfpDateEdit
-    Private WithEvents ucdDatum As ObraBex.WfpDateEdit
-    Private WithEvents ucdDatumAnderun As ObraBex.WfpDateEdit
-    Private WithEvents uctUserCreate As ObraBex.WfpTextEdit
-    Private WithEvents uctUserAnderung As ObraBex.WfpTextEdit
+    Private WithEvents uctFreigabeNameLos As ObraBex.MidetorTextEdit
+    Private WithEvents uctGesperrtNameLos As ObraBex.MidetorTextEdit
+    Private WithEvents ucdDatumFreigabeLos As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDatumGesperrtLos As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDatum As ObraBex.MidetorDateEdit
+    Private WithEvents ucdDatumAnderun As ObraBex.MidetorDateEdit
+    Private WithEvents uctUserCreate As ObraBex.MidetorTextEdit
+    Private WithEvents uctUserAnderung As ObraBex.MidetorTextEdit
 #End Region
 #Region "Freifelder"
-    Private WithEvents ucdFreiDatum5Los As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum4Los As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum3Los As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum2Los As ObraBex.WfpDateEdit
-    Private WithEvents ucdFreiDatum1Los As ObraBex.WfpDateEdit
-    Private WithEvents ucnFreiNum5Los As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum4Los As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum3Los As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum2Los As ObraBex.WfpNumberEdit
-    Private WithEvents ucnFreiNum1Los As ObraBex.WfpNumberEdit
+    Private WithEvents ucdFreiDatum5Los As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum4Los As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum3Los As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum2Los As ObraBex.MidetorDateEdit
+    Private WithEvents ucdFreiDatum1Los As ObraBex.MidetorDateEdit
+    Private WithEvents ucnFreiNum5Los As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum4Los As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum3Los As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum2Los As ObraBex.MidetorNumberEdit
+    Private WithEvents ucnFreiNum1Los As ObraBex.MidetorNumberEdit
     Private WithEvents uccFreiBit5Los As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit4Los As ObraBex.WfpCheckEdit
     Private WithEvents uccFreiBit3Los As ObraBex.WfpCheckEdit
@@ -64,11 +64,11 @@ Public Class ucHabLos
     Private WithEvents uchRelTable4Los As ObraBex.WfpHelpEdit
 #End Region
 #Region "Freifelder Text"
-    Private WithEvents uctFreiText5Los As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText4Los As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText3Los As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText2Los As ObraBex.WfpTextEdit
-    Private WithEvents uctFreiText1Los As ObraBex.WfpTextEdit
+    Private WithEvents uctFreiText5Los As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText4Los As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText3Los As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText2Los As ObraBex.MidetorTextEdit
+    Private WithEvents uctFreiText1Los As ObraBex.MidetorTextEdit
 #End Region
 #End Region
 

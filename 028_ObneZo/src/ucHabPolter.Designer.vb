@@ -28,21 +28,21 @@ Partial Class ucHabPolter
         Me.uccFreiCheck3Polter = New ObraBex.WfpCheckEdit()
         Me.uccFreiCheck2Polter = New ObraBex.WfpCheckEdit()
         Me.uccFreiCheck1Polter = New ObraBex.WfpCheckEdit()
-        Me.uctFreiText5Polter = New ObraBex.WfpTextEdit()
-        Me.uctFreiText4Polter = New ObraBex.WfpTextEdit()
-        Me.uctFreiText3Polter = New ObraBex.WfpTextEdit()
-        Me.uctFreiText2Polter = New ObraBex.WfpTextEdit()
-        Me.uctFreiText1Polter = New ObraBex.WfpTextEdit()
-        Me.ucdFreiDatum5Polter = New ObraBex.WfpDateEdit()
-        Me.ucdFreiDatum4Polter = New ObraBex.WfpDateEdit()
-        Me.ucdFreiDatum3Polter = New ObraBex.WfpDateEdit()
-        Me.ucdFreiDatum2Polter = New ObraBex.WfpDateEdit()
-        Me.ucdFreiDatum1Polter = New ObraBex.WfpDateEdit()
-        Me.ucnFreiNum5Polter = New ObraBex.WfpNumberEdit()
-        Me.ucnFreiNum4Polter = New ObraBex.WfpNumberEdit()
-        Me.ucnFreiNum3Polter = New ObraBex.WfpNumberEdit()
-        Me.ucnFreiNum2Polter = New ObraBex.WfpNumberEdit()
-        Me.ucnFreiNum1Polter = New ObraBex.WfpNumberEdit()
+        Me.uctFreiText5Polter = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText4Polter = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText3Polter = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText2Polter = New ObraBex.MidetorTextEdit()
+        Me.uctFreiText1Polter = New ObraBex.MidetorTextEdit()
+        Me.ucdFreiDatum5Polter = New ObraBex.MidetorDateEdit()
+        Me.ucdFreiDatum4Polter = New ObraBex.MidetorDateEdit()
+        Me.ucdFreiDatum3Polter = New ObraBex.MidetorDateEdit()
+        Me.ucdFreiDatum2Polter = New ObraBex.MidetorDateEdit()
+        Me.ucdFreiDatum1Polter = New ObraBex.MidetorDateEdit()
+        Me.ucnFreiNum5Polter = New ObraBex.MidetorNumberEdit()
+        Me.ucnFreiNum4Polter = New ObraBex.MidetorNumberEdit()
+        Me.ucnFreiNum3Polter = New ObraBex.MidetorNumberEdit()
+        Me.ucnFreiNum2Polter = New ObraBex.MidetorNumberEdit()
+        Me.ucnFreiNum1Polter = New ObraBex.MidetorNumberEdit()
         Me.uchRelTable10Polter = New ObraBex.WfpHelpEdit()
         Me.uchRelTable9Polter = New ObraBex.WfpHelpEdit()
         Me.uchRelTable8Polter = New ObraBex.WfpHelpEdit()
@@ -53,23 +53,23 @@ Partial Class ucHabPolter
         Me.uchRelTable3Polter = New ObraBex.WfpHelpEdit()
         Me.uchRelTable2Polter = New ObraBex.WfpHelpEdit()
         Me.uchRelTable1Polter = New ObraBex.WfpHelpEdit()
-        Me.ucRTFBemPolExtern = New ObraBex.WfpRtfEdit()
-        Me.ucRTFBemerkungPol = New ObraBex.WfpRtfEdit()
+        Me.ucRTFBemPolExtern = New ObraBex.MidetorRtfEdit()
+        Me.ucRTFBemerkungPol = New ObraBex.MidetorRtfEdit()
         Me.uchAdrAnsprechWB = New ObraBex.WfpHelpEdit()
         Me.uchGemeinde = New ObraBex.WfpHelpEdit()
-        Me.ucrLagerPlatz = New ObraBex.WfpRtfEdit()
-        Me.uctGeoSridLat = New ObraBex.WfpTextEdit()
-        Me.uctGeoSridLong = New ObraBex.WfpTextEdit()
-        Me.ucnNL_PID = New ObraBex.WfpNumberEdit()
+        Me.ucrLagerPlatz = New ObraBex.MidetorRtfEdit()
+        Me.uctGeoSridLat = New ObraBex.MidetorTextEdit()
+        Me.uctGeoSridLong = New ObraBex.MidetorTextEdit()
+        Me.ucnNL_PID = New ObraBex.MidetorNumberEdit()
         Me.uccHolzschutz = New ObraBex.WfpCheckEdit()
         Me.uchWegeZustand = New ObraBex.WfpHelpEdit()
-        Me.ucdPolter = New ObraBex.WfpDateEdit()
+        Me.ucdPolter = New ObraBex.MidetorDateEdit()
         Me.uchAbfuhrstatus = New ObraBex.WfpHelpEdit()
-        Me.uctGeoLat = New ObraBex.WfpTextEdit()
-        Me.uctGeoLong = New ObraBex.WfpTextEdit()
-        Me.uctGeoPositionLong = New ObraBex.WfpTextEdit()
-        Me.uctGeoPositionLat = New ObraBex.WfpTextEdit()
-        Me.uctNummerPol = New ObraBex.WfpTextEdit()
+        Me.uctGeoLat = New ObraBex.MidetorTextEdit()
+        Me.uctGeoLong = New ObraBex.MidetorTextEdit()
+        Me.uctGeoPositionLong = New ObraBex.MidetorTextEdit()
+        Me.uctGeoPositionLat = New ObraBex.MidetorTextEdit()
+        Me.uctNummerPol = New ObraBex.MidetorTextEdit()
         Me.xtpPolterDoc = New DevExpress.XtraTab.XtraTabPage()
         Me.ucDocPolter = New ObneZo.ucHabDokument()
         CType(Me.xtcPolterdaten, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -661,22 +661,22 @@ Partial Class ucHabPolter
 
     Friend WithEvents uchAdrAnsprechWB As ObraBex.WfpHelpEdit
     Friend WithEvents uchGemeinde As ObraBex.WfpHelpEdit
-    Friend WithEvents ucrLagerPlatz As ObraBex.WfpRtfEdit
+    Friend WithEvents ucrLagerPlatz As ObraBex.MidetorRtfEdit
 
-    Friend WithEvents uctGeoSridLat As ObraBex.WfpTextEdit
-    Friend WithEvents uctGeoSridLong As ObraBex.WfpTextEdit
-    Friend WithEvents ucnNL_PID As ObraBex.WfpNumberEdit
+    Friend WithEvents uctGeoSridLat As ObraBex.MidetorTextEdit
+    Friend WithEvents uctGeoSridLong As ObraBex.MidetorTextEdit
+    Friend WithEvents ucnNL_PID As ObraBex.MidetorNumberEdit
     Friend WithEvents uccHolzschutz As ObraBex.WfpCheckEdit
     Friend WithEvents uchWegeZustand As ObraBex.WfpHelpEdit
-    Friend WithEvents ucdPolter As ObraBex.WfpDateEdit
+    Friend WithEvents ucdPolter As ObraBex.MidetorDateEdit
     Friend WithEvents uchAbfuhrstatus As ObraBex.WfpHelpEdit
-    Friend WithEvents uctGeoLat As ObraBex.WfpTextEdit
-    Friend WithEvents uctGeoLong As ObraBex.WfpTextEdit
-    Friend WithEvents uctGeoPositionLong As ObraBex.WfpTextEdit
-    Friend WithEvents uctGeoPositionLat As ObraBex.WfpTextEdit
-    Friend WithEvents uctNummerPol As ObraBex.WfpTextEdit
-    Friend WithEvents ucRTFBemerkungPol As ObraBex.WfpRtfEdit
-    Friend WithEvents ucRTFBemPolExtern As ObraBex.WfpRtfEdit
+    Friend WithEvents uctGeoLat As ObraBex.MidetorTextEdit
+    Friend WithEvents uctGeoLong As ObraBex.MidetorTextEdit
+    Friend WithEvents uctGeoPositionLong As ObraBex.MidetorTextEdit
+    Friend WithEvents uctGeoPositionLat As ObraBex.MidetorTextEdit
+    Friend WithEvents uctNummerPol As ObraBex.MidetorTextEdit
+    Friend WithEvents ucRTFBemerkungPol As ObraBex.MidetorRtfEdit
+    Friend WithEvents ucRTFBemPolExtern As ObraBex.MidetorRtfEdit
     Friend WithEvents uchRelTable10Polter As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable9Polter As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable8Polter As ObraBex.WfpHelpEdit
@@ -687,21 +687,21 @@ Partial Class ucHabPolter
     Friend WithEvents uchRelTable3Polter As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable2Polter As ObraBex.WfpHelpEdit
     Friend WithEvents uchRelTable1Polter As ObraBex.WfpHelpEdit
-    Friend WithEvents ucnFreiNum5Polter As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum4Polter As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum3Polter As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum2Polter As ObraBex.WfpNumberEdit
-    Friend WithEvents ucnFreiNum1Polter As ObraBex.WfpNumberEdit
-    Friend WithEvents ucdFreiDatum5Polter As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum4Polter As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum3Polter As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum2Polter As ObraBex.WfpDateEdit
-    Friend WithEvents ucdFreiDatum1Polter As ObraBex.WfpDateEdit
-    Friend WithEvents uctFreiText5Polter As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText4Polter As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText3Polter As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText2Polter As ObraBex.WfpTextEdit
-    Friend WithEvents uctFreiText1Polter As ObraBex.WfpTextEdit
+    Friend WithEvents ucnFreiNum5Polter As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum4Polter As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum3Polter As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum2Polter As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucnFreiNum1Polter As ObraBex.MidetorNumberEdit
+    Friend WithEvents ucdFreiDatum5Polter As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum4Polter As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum3Polter As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum2Polter As ObraBex.MidetorDateEdit
+    Friend WithEvents ucdFreiDatum1Polter As ObraBex.MidetorDateEdit
+    Friend WithEvents uctFreiText5Polter As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText4Polter As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText3Polter As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText2Polter As ObraBex.MidetorTextEdit
+    Friend WithEvents uctFreiText1Polter As ObraBex.MidetorTextEdit
     Friend WithEvents uccFreiCheck2Polter As ObraBex.WfpCheckEdit
     Friend WithEvents uccFreiCheck1Polter As ObraBex.WfpCheckEdit
     Friend WithEvents uccFreiCheck5Polter As ObraBex.WfpCheckEdit

@@ -1,0 +1,20 @@
+// Stand-in for the SVG image gallery library: WfpSVGImageGallery.C_ResIconsSVG (icons by name from 010_MyResources).
+using System.Reflection;
+using System.Resources;
+using DevExpress.Utils.Svg;
+
+namespace WfpSVGImageGallery
+{
+    public static class C_ResIconsSVG
+    {
+        static ResourceManager _res;
+        static ResourceManager Res { get { return _res ?? (_res = new ResourceManager("WfpLoc.res_RibbIconsSvg", Assembly.Load("MyResources"))); } }
+
+        /// <summary>The icon of that name; null when the program's icons hold none.</summary>
+        public static SvgImage GetImageByName(string name)
+        {
+            if (string.IsNullOrEmpty(name)) return null;
+            return Res.GetObject(name) as SvgImage;
+        }
+    }
+}
