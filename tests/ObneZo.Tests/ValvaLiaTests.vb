@@ -127,4 +127,44 @@ Public Class ValvaLiaTests
             Assert.Equal(DevExpress.Pdf.PdfDocumentPrintingPermissions.None, uc.encrypt.PrintingPermissions)
         End Using
     End Sub
+    <Fact>
+    Public Sub ColumnSelect_AppendsAfterTheSelectedColumn_MovesByDrop_AndOkReturnsTheIdsInOrder()
+        Dim cfg As New CalbeTra.ModuleConfig
+        For Each c In {New CalbeTra.ModuleConfigColumn(1, "Baumart") With {.Group = "Holz"}, New CalbeTra.ModuleConfigColumn(2, "Menge") With {.Group = "Holz"}, New CalbeTra.ModuleConfigColumn(3, "Preis") With {.Group = "Geld"}}
+            cfg.AddColumn(c)
+        Next
+        Using frm As New Form, uc As New ucColumnSelect
+            frm.Controls.Add(uc)
+            frm.Show()
+            uc.ShowGroupSuffix = True
+            uc.Column1 = New ArrayList From {New Object() {"1", "Art des Holzes"}, New Object() {"3", "Preis je fm"}}
+            uc.Run(New ArrayList From {2}, cfg)
+            ' Two groups in order of appearance, leaves sorted by caption; the preselected id is chosen.
+            Assert.Equal({"Holz", "Geld"}, uc.tlFields.Nodes.Select(Function(n) CStr(n(0))).ToArray())
+            Assert.Equal({"Baumart", "Menge"}, uc.tlFields.Nodes(0).Nodes.Select(Function(n) CStr(n(0))).ToArray())
+            Assert.Equal("Art des Holzes", uc.tlFields.Nodes(0).Nodes(0)(1))
+
+            uc.tlFields.Selection.Clear()
+            uc.tlFields.Selection.Add(uc.tlFields.Nodes(0).Nodes(0))
+            uc.tlFields.Selection.Add(uc.tlFields.Nodes(1).Nodes(0))
+            DirectCast(uc.Controls.Find("bAppendSelected", True)(0), Button).PerformClick()
+            Assert.Equal({2, 1, 3}, uc.OK().Cast(Of Integer).ToArray())
+
+            ' Dropping "Preis" on the first chosen column puts it right after that column.
+            Dim tl = uc.tlChoosenFields
+            Dim b = DirectCast(tl, TreeView).Nodes(0).Bounds
+            Dim pt = tl.PointToScreen(New Drawing.Point(b.X + 2, b.Y + b.Height \ 2))
+            Dim drop As New DragEventArgs(New DataObject(tl.Nodes(2)), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tl, {drop})
+            Assert.Equal({2, 3, 1}, uc.OK().Cast(Of Integer).ToArray())
+            Assert.Equal("Preis je fm", tl.Nodes(1)(1))
+
+            tl.Selection.Clear()
+            tl.Selection.Add(tl.Nodes(0))
+            DirectCast(uc.Controls.Find("bRemoveSelected", True)(0), Button).PerformClick()
+            Assert.Equal({3, 1}, uc.OK().Cast(Of Integer).ToArray())
+            ' The removed column is marked in the list of all columns.
+            Assert.True(uc.tlFields.Nodes(0).Nodes(1).Selected)
+        End Using
+    End Sub
 End Class

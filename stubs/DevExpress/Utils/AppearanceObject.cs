@@ -26,6 +26,8 @@ namespace DevExpress.Utils
         public Color BackColor { get; set; }
         public Color BackColor2 { get; set; }
         public Color BorderColor { get; set; }
+        public ContentAlignment ImageAlign { get; set; }
+        public Image Image { get; set; }
         public int FontSizeDelta { get; set; }
         public FontStyle FontStyleDelta { get; set; }
         public AppearanceOptions Options { get; } = new AppearanceOptions();

@@ -13,5 +13,6 @@ namespace DevExpress.Utils
         public bool UseBackColor { get; set; }
         public bool UseBorderColor { get; set; }
         public bool UseTextOptions { get; set; }
+        public bool UseImageAlign { get; set; }
     }
 }

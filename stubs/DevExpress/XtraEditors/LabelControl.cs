@@ -8,6 +8,8 @@ namespace DevExpress.XtraEditors
         public LabelControl() { AutoSize = true; }
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
         public LabelAutoSizeMode AutoSizeMode { get; set; }
+        public ImageAlignToText ImageAlignToText { get; set; }
+        public int IndentBetweenImageAndText { get; set; }
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
     }

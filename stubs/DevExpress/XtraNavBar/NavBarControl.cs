@@ -12,6 +12,9 @@ namespace DevExpress.XtraNavBar
     {
         private NavBarGroup activeGroup;
         public List<NavBarGroup> Groups { get; } = new List<NavBarGroup>();
+        public NavBarItemCollection Items { get; } = new NavBarItemCollection();
+        public LinkSelectionModeType LinkSelectionMode { get; set; }
+        public NavBarItemLink SelectedLink { get { return activeGroup?.SelectedLink; } }
         public NavPaneOptions OptionsNavPane { get; } = new NavPaneOptions();
         public NavBarViewKind PaintStyleKind { get; set; }
         public NavBarGroup ActiveGroup

@@ -5,6 +5,11 @@ namespace DevExpress.XtraNavBar
 {
     public class NavBarGroup : Component
     {
+        public NavBarGroup() { ItemLinks = new NavBarItemLinkCollection(this); }
+        public NavBarItemLinkCollection ItemLinks { get; }
+        public int SelectedLinkIndex { get; set; } = -1;
+        public NavBarItemLink SelectedLink { get { return SelectedLinkIndex >= 0 && SelectedLinkIndex < ItemLinks.Count ? ItemLinks[SelectedLinkIndex] : null; } }
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public string Name { get; set; } = "";
         public string Caption { get; set; } = "";
         public NavBarGroupControlContainer ControlContainer { get; set; }

@@ -1,23 +1,271 @@
 // Stand-in for the DevExpress library: DevExpress.XtraTreeList.TreeList.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
 using System.Xml.Linq;
 using DevExpress.Utils;
 using DevExpress.XtraTreeList.Columns;
+using DevExpress.XtraTreeList.Nodes;
 
 namespace DevExpress.XtraTreeList
 {
-    /// <summary>A tree of nodes with columns; its layout (the columns' order, sorting and widths) is saved as XML.</summary>
-    public class TreeList : TreeView
+    /// <summary>A tree of nodes with one value per column, over a WinForms TreeView that shows each node's visible values.
+    /// It keeps the focused node and a selection of several nodes, starts a drag of the focused node (data: the TreeListNode)
+    /// and raises the node events from the TreeView's events. Its layout (the columns' order, sorting and widths) is saved as XML.</summary>
+    public class TreeList : TreeView, ISupportInitialize
     {
-        public TreeListColumnCollection Columns { get; } = new TreeListColumnCollection();
+        int nextId, topVisibleNodeIndex;
+        TreeListNode focusedNode;
+        bool syncing;
+
+        public TreeList()
+        {
+            Columns = new TreeListColumnCollection(this);
+            Nodes = new TreeListNodes(this);
+            Selection = new TreeListMultiSelection(this);
+            HideSelection = false;
+        }
+
+        public TreeListColumnCollection Columns { get; }
+        public new TreeListNodes Nodes { get; }
+        public TreeListMultiSelection Selection { get; }
+        public DevExpress.XtraGrid.GridControl.RepositoryItemList RepositoryItems { get; } = new DevExpress.XtraGrid.GridControl.RepositoryItemList();
+        public TreeListOptionsBehavior OptionsBehavior { get; } = new TreeListOptionsBehavior();
+        public TreeListOptionsDragAndDrop OptionsDragAndDrop { get; } = new TreeListOptionsDragAndDrop();
+        public TreeListOptionsFilter OptionsFilter { get; } = new TreeListOptionsFilter();
+        public TreeListOptionsFind OptionsFind { get; } = new TreeListOptionsFind();
+        public TreeListOptionsMenu OptionsMenu { get; } = new TreeListOptionsMenu();
+        public TreeListOptionsSelection OptionsSelection { get; } = new TreeListOptionsSelection();
+        public TreeListOptionsView OptionsView { get; } = new TreeListOptionsView();
+        public TreeListOptionsCustomization OptionsCustomization { get; } = new TreeListOptionsCustomization();
+        public TreeListOptionsLayout OptionsLayout { get; } = new TreeListOptionsLayout();
+        public int MinWidth { get; set; }
+        public int TreeLevelWidth { get; set; } = 18;
+        public string KeyFieldName { get; set; } = "";
+        public string ParentFieldName { get; set; } = "";
+
+        public event EventHandler<FocusedNodeChangedEventArgs> FocusedNodeChanged;
+        public event EventHandler SelectionChanged;
+        public event EventHandler<GetCustomNodeCellStyleEventArgs> NodeCellStyle;
+        public event EventHandler<GetCustomNodeCellEditEventArgs> CustomNodeCellEdit;
+        public event EventHandler<CompareNodeValuesEventArgs> CompareNodeValues;
+        public event EventHandler<CalcNodeDragImageIndexEventArgs> CalcNodeDragImageIndex;
+        public event EventHandler<BeforeDropNodeEventArgs> BeforeDropNode;
+        public event EventHandler<CellValueChangedEventArgs> CellValueChanged;
+        public event CancelEventHandler ShowingEditor;
+
+        /// <summary>The columns shown, in their VisibleIndex order.</summary>
+        public IEnumerable<TreeListColumn> VisibleColumns { get { return Columns.Where(c => c.VisibleIndex >= 0).OrderBy(c => c.VisibleIndex); } }
+
+        public void BeginInit() { }
+        public void EndInit() { RefreshNodes(); }
+        public void BeginUnboundLoad() { BeginUpdate(); }
+        public void EndUnboundLoad() { EndUpdate(); }
+        public void RefreshDataSource() { RefreshNodes(); }
+        public void ExpandAll() { base.ExpandAll(); }
+
+        /// <summary>Adds a node with the values of nodeData (an array: one value a column) under parentNode (Nothing: at the root).</summary>
+        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode)
+        {
+            var owner = parentNode == null ? Nodes : parentNode.Nodes;
+            var node = new TreeListNode(nextId++, owner) { ParentNode = parentNode };
+            node.SetData(nodeData);
+            owner.List.Add(node);
+            (parentNode == null ? base.Nodes : parentNode.View.Nodes).Add(node.View);
+            node.UpdateView();
+            if (focusedNode == null) FocusedNode = node;
+            return node;
+        }
+        /// <summary>Adds a node under the node with the id parentNodeId (-1: at the root).</summary>
+        public TreeListNode AppendNode(object nodeData, int parentNodeId) { return AppendNode(nodeData, FindNodeByID(parentNodeId)); }
+
+        public TreeListNode FindNodeByID(int id) { return AllNodes().FirstOrDefault(n => n.Id == id); }
+
+        /// <summary>Removes the node with its children; the focus moves to the next node, else the previous, else the parent.</summary>
+        public void DeleteNode(TreeListNode node)
+        {
+            if (node == null || node.TreeList != this) return;
+            var owner = node.OwnerNodes;
+            int i = owner.IndexOf(node);
+            if (i < 0) return;
+            bool hadFocus = focusedNode != null && (focusedNode == node || IsBelow(focusedNode, node));
+            TreeListNode next = i + 1 < owner.Count ? owner[i + 1] : i > 0 ? owner[i - 1] : node.ParentNode;
+            foreach (var n in Flatten(node).ToList()) Selection.Forget(n);
+            owner.List.RemoveAt(i);
+            node.View.Remove();
+            if (hadFocus) { focusedNode = null; FocusedNode = next; }
+        }
+
+        public int GetNodeIndex(TreeListNode node) { return node == null || node.OwnerNodes == null ? -1 : node.OwnerNodes.IndexOf(node); }
+
+        /// <summary>Moves the node to the index among its siblings (past the end: the last place).</summary>
+        public void SetNodeIndex(TreeListNode node, int index)
+        {
+            if (node == null) return;
+            var owner = node.OwnerNodes;
+            int i = owner.IndexOf(node);
+            if (i < 0) return;
+            owner.List.RemoveAt(i);
+            index = Math.Max(0, Math.Min(index, owner.List.Count));
+            owner.List.Insert(index, node);
+            var viewNodes = node.ParentNode == null ? base.Nodes : node.ParentNode.View.Nodes;
+            syncing = true;
+            try { node.View.Remove(); viewNodes.Insert(index, node.View); if (focusedNode == node) SelectedNode = node.View; }
+            finally { syncing = false; }
+        }
+
+        public TreeListNode FocusedNode
+        {
+            get { return focusedNode; }
+            set
+            {
+                if (value == focusedNode) return;
+                var old = focusedNode;
+                focusedNode = value;
+                syncing = true;
+                try { SelectedNode = value?.View; }
+                finally { syncing = false; }
+                if (value != null && !Selection.Contains(value)) Selection.Set(value);
+                FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, value));
+            }
+        }
+        public TreeListColumn FocusedColumn { get; set; }
+
+        public void MoveFirst() { FocusedNode = Nodes.FirstNode; }
+        public void MoveLast()
+        {
+            var n = Nodes.LastNode;
+            while (n != null && n.Expanded && n.Nodes.Count > 0) n = n.Nodes.LastNode;
+            FocusedNode = n;
+        }
+        public void MoveNext() { var l = VisibleNodes(); int i = l.IndexOf(focusedNode); if (i + 1 < l.Count) FocusedNode = l[i + 1]; }
+        public void MovePrev() { var l = VisibleNodes(); int i = l.IndexOf(focusedNode); if (i > 0) FocusedNode = l[i - 1]; }
+
+        /// <summary>Index of the first node shown among the expanded nodes; setting it scrolls that node to the top.</summary>
+        public int TopVisibleNodeIndex
+        {
+            get { return topVisibleNodeIndex; }
+            set
+            {
+                topVisibleNodeIndex = value;
+                var l = VisibleNodes();
+                if (value >= 0 && value < l.Count && IsHandleCreated) TopNode = l[value].View;
+            }
+        }
+
+        public TreeListHitInfo CalcHitInfo(Point pt)
+        {
+            var view = GetNodeAt(pt);
+            var info = new TreeListHitInfo { Node = view?.Tag as TreeListNode };
+            if (info.Node != null)
+            {
+                int x = pt.X;
+                foreach (var c in VisibleColumns) { if (x < c.Width) { info.Column = c; break; } x -= c.Width; }
+                info.HitInfoType = HitInfoType.Cell;
+            }
+            return info;
+        }
 
         public void SaveLayoutToStream(Stream stream, OptionsLayoutBase options)
         {
             new XDocument(new XElement("XtraSerializer", Columns.Select(c => new XElement("Column",
                 new XAttribute("FieldName", c.FieldName ?? ""), new XAttribute("VisibleIndex", c.VisibleIndex),
                 new XAttribute("SortIndex", c.SortIndex), new XAttribute("SortOrder", c.SortOrder), new XAttribute("Width", c.Width))))).Save(stream);
+        }
+
+        /// <summary>Shows the values again after columns were added, hidden or moved.</summary>
+        public void RefreshNodes() { foreach (var n in AllNodes()) n.UpdateView(); }
+
+        internal IEnumerable<TreeListNode> AllNodes() { return Nodes.SelectMany(Flatten); }
+        static IEnumerable<TreeListNode> Flatten(TreeListNode n) { return new[] { n }.Concat(n.Nodes.SelectMany(Flatten)); }
+        static bool IsBelow(TreeListNode n, TreeListNode ancestor) { for (var p = n.ParentNode; p != null; p = p.ParentNode) if (p == ancestor) return true; return false; }
+        List<TreeListNode> VisibleNodes()
+        {
+            var l = new List<TreeListNode>();
+            void Walk(TreeListNodes ns) { foreach (var n in ns) { l.Add(n); if (n.Expanded) Walk(n.Nodes); } }
+            Walk(Nodes);
+            return l;
+        }
+
+        internal void RaiseSelectionChanged() { SelectionChanged?.Invoke(this, EventArgs.Empty); }
+        internal void RaiseCellValueChanged(TreeListNode node, int columnIndex, object value)
+        {
+            CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(columnIndex < Columns.Count ? Columns[columnIndex] : null, node, value));
+        }
+        internal AppearanceObject RaiseNodeCellStyle(TreeListNode node, TreeListColumn column)
+        {
+            if (NodeCellStyle == null) return null;
+            var e = new GetCustomNodeCellStyleEventArgs(column, node, new AppearanceObject { Font = Font });
+            NodeCellStyle(this, e);
+            return e.Appearance;
+        }
+        /// <summary>The editor for a cell: the column's, or what CustomNodeCellEdit chooses.</summary>
+        public DevExpress.XtraEditors.Repository.RepositoryItem GetNodeCellEdit(TreeListNode node, TreeListColumn column)
+        {
+            var e = new GetCustomNodeCellEditEventArgs(column, node, column?.ColumnEdit);
+            CustomNodeCellEdit?.Invoke(this, e);
+            return e.RepositoryItem;
+        }
+        /// <summary>Compares two nodes' values of a column; CompareNodeValues may give the result.</summary>
+        public int CompareNodes(TreeListNode node1, TreeListNode node2, TreeListColumn column)
+        {
+            var v1 = node1[column]; var v2 = node2[column];
+            var e = new CompareNodeValuesEventArgs(node1, node2, v1, v2, column) { Result = Comparer<object>.Default.Compare(v1 is DBNull ? null : v1, v2 is DBNull ? null : v2) };
+            CompareNodeValues?.Invoke(this, e);
+            return e.Result;
+        }
+        /// <summary>Whether an editor may open in the focused cell (ShowingEditor may refuse).</summary>
+        public bool CanShowEditor()
+        {
+            if (!OptionsBehavior.Editable) return false;
+            var e = new CancelEventArgs();
+            ShowingEditor?.Invoke(this, e);
+            return !e.Cancel;
+        }
+
+        protected override void OnAfterSelect(TreeViewEventArgs e)
+        {
+            base.OnAfterSelect(e);
+            if (syncing || !(e.Node?.Tag is TreeListNode node)) return;
+            bool add = OptionsSelection.MultiSelect && (ModifierKeys & Keys.Control) != 0;
+            if (add) { if (node.Selected) Selection.Remove(node); else Selection.Add(node); }
+            else Selection.Set(node);
+            var old = focusedNode;
+            focusedNode = node;
+            if (old != node) FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, node));
+        }
+
+        protected override void OnItemDrag(ItemDragEventArgs e)
+        {
+            base.OnItemDrag(e);
+            if (OptionsDragAndDrop.DragNodesMode == DragNodesMode.None || !(e.Item is TreeNode view) || !(view.Tag is TreeListNode node)) return;
+            CalcNodeDragImageIndex?.Invoke(this, new CalcNodeDragImageIndexEventArgs(node));
+            DoDragDrop(new DataObject(node), DragDropEffects.Move | DragDropEffects.Copy);
+        }
+
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
+            if (OptionsDragAndDrop.DragNodesMode != DragNodesMode.None) AllowDrop = true;
+        }
+
+        /// <summary>After the DragDrop handlers: a node of this tree dropped on another node of it, if the handlers left the
+        /// effect and BeforeDropNode does not cancel, moves after that node among its siblings.</summary>
+        protected override void OnDragDrop(DragEventArgs e)
+        {
+            base.OnDragDrop(e);
+            var node = e.Data?.GetData(typeof(TreeListNode)) as TreeListNode;
+            if (node == null || node.TreeList != this || e.Effect == DragDropEffects.None || OptionsDragAndDrop.DropNodesMode == DropNodesMode.None) return;
+            var target = CalcHitInfo(PointToClient(new Point(e.X, e.Y))).Node;
+            var before = new BeforeDropNodeEventArgs(node, target);
+            BeforeDropNode?.Invoke(this, before);
+            if (before.Cancel || target == null || target == node || target.OwnerNodes != node.OwnerNodes) return;
+            int i = GetNodeIndex(target);
+            SetNodeIndex(node, GetNodeIndex(node) < i ? i : i + 1);
         }
     }
 }

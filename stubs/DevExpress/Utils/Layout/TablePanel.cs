@@ -10,6 +10,7 @@ namespace DevExpress.Utils.Layout
     {
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
+        public bool UseSkinIndents { get; set; }
         public TablePanel()
         {
             Columns = new TablePanelEntityCollection<TablePanelColumn>(SyncColumns);

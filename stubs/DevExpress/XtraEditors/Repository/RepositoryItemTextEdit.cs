@@ -9,6 +9,8 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemTextEdit : RepositoryItem
     {
         private int _maxLength;
+        /// <summary>Lines a memo editor shows (MemoEdit's properties; 0: as many as fit).</summary>
+        public int LinesCount { get; set; }
         public RepositoryItemTextEdit() { AdvancedModeOptions = new DevExpress.XtraEditors.TextEditAdvancedModeOptions(this); }
         public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>

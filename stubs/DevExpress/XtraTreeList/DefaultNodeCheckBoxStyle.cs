@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraTreeList.DefaultNodeCheckBoxStyle.
+namespace DevExpress.XtraTreeList
+{
+    public enum DefaultNodeCheckBoxStyle { Default, Check, Radio }
+}

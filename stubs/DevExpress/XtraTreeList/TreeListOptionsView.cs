@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.XtraTreeList.TreeListOptionsView.
+namespace DevExpress.XtraTreeList
+{
+    public class TreeListOptionsView
+    {
+        public bool ShowColumns { get; set; } = true;
+        public bool ShowHorzLines { get; set; } = true;
+        public bool ShowVertLines { get; set; } = true;
+        public bool ShowIndicator { get; set; } = true;
+        public bool ShowRoot { get; set; } = true;
+        public bool AutoWidth { get; set; } = true;
+        public bool ShowButtons { get; set; } = true;
+        public bool ShowFooter { get; set; }
+        public bool ShowAutoFilterRow { get; set; }
+        public bool ShowCheckBoxes { get; set; }
+        public DefaultNodeCheckBoxStyle CheckBoxStyle { get; set; }
+        public DrawFocusRectStyle FocusRectStyle { get; set; }
+        public bool ShowFilterPanelMode { get; set; }
+    }
+}
