@@ -58,7 +58,7 @@ Public Class F_ColumnSelect
             ' The caller's list is reassigned only on OK.
             pArrListIdByRef = UcColumnSelect1.OK()
 
-            Dim sGenTyp As String = TypGen(pTypIZ)
+            Dim sGenTyp As String = WfpNGgen.C_Gen.TypGen(pTypIZ)
 
             With UcColumnSelect1.Ander
                 ' Each Ander entry holds the field ID at index 0 and the new text at index 1.
@@ -81,7 +81,7 @@ Public Class F_ColumnSelect
 
     Private Function F_FieldsRun(ByVal pTypIZ As String, ByRef pCbByRef As ModuleConfig) As ArrayList
 
-        Dim sGenTyp As String = TypGen(pTypIZ)
+        Dim sGenTyp As String = WfpNGgen.C_Gen.TypGen(pTypIZ)
         Dim dtTable As DataTable
         Dim arrFelds As ArrayList
 

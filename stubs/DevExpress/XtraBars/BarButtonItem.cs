@@ -11,6 +11,8 @@ namespace DevExpress.XtraBars
         public PopupMenu DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }
         /// <summary>The pressed state of a check-style button.</summary>
-        public bool Down { get; set; }
+        public bool Down { get { return down; } set { if (down == value) return; down = value; DownChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
+        bool down;
+        public event ItemClickEventHandler DownChanged;
     }
 }

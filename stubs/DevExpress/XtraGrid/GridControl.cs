@@ -168,6 +168,7 @@ namespace DevExpress.XtraGrid
             if (!e.Handled) base.OnKeyPress(e);
         }
         public event ViewFocusEventHandler FocusedViewChanged;
+        public event EventHandler<ViewOperationEventArgs> ViewRegistered;
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);

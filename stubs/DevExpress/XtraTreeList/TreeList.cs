@@ -239,6 +239,41 @@ namespace DevExpress.XtraTreeList
             if (old != node) FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, node));
         }
 
+        DevExpress.XtraEditors.CheckEdit checkEditor;
+        DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit checkItem;
+
+        /// <summary>A click on a cell whose editor is a check edit toggles it in place, through a check editor hosted in the
+        /// tree (the sender of the item's EditValueChanging and CheckedChanged), if ShowingEditor allows; the cell takes its state.</summary>
+        protected override void OnNodeMouseClick(TreeNodeMouseClickEventArgs e)
+        {
+            base.OnNodeMouseClick(e);
+            var hit = CalcHitInfo(e.Location);
+            if (e.Button != MouseButtons.Left || hit.Node == null || hit.Column == null) return;
+            FocusedNode = hit.Node;
+            FocusedColumn = hit.Column;
+            ToggleCheckCell(hit.Node, hit.Column);
+        }
+        /// <summary>Toggles a check cell of the focused node as a click on it does.</summary>
+        public void ToggleCheckCell(TreeListNode node, TreeListColumn column)
+        {
+            var item = GetNodeCellEdit(node, column) as DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit;
+            if (item == null || column.OptionsColumn.ReadOnly || !column.OptionsColumn.AllowEdit || !CanShowEditor()) return;
+            if (checkEditor == null)
+            {
+                checkEditor = new DevExpress.XtraEditors.CheckEdit { Visible = false };
+                checkEditor.EditValueChanging += (s, a) => checkItem?.RaiseEditValueChanging(s, a);
+                checkEditor.CheckedChanged += (s, a) => { checkItem?.RaiseCheckedChanged(s); checkItem?.RaiseEditValueChanged(s); };
+                Controls.Add(checkEditor);
+            }
+            checkItem = null;
+            object old = node[column];
+            checkEditor.Checked = old != null && !(old is DBNull) && Convert.ToBoolean(old);
+            checkItem = item;
+            try { checkEditor.Checked = !checkEditor.Checked; }
+            finally { checkItem = null; }
+            node[column] = checkEditor.Checked;
+        }
+
         protected override void OnItemDrag(ItemDragEventArgs e)
         {
             base.OnItemDrag(e);

@@ -23,6 +23,11 @@ namespace DevExpress.XtraEditors.Repository
         public virtual bool ReadOnly { get; set; }
         public ExportMode ExportMode { get; set; }
         public bool AllowHtmlDraw { get; set; }
+        /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
+        public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
+        public event EventHandler EditValueChanged;
+        internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
+        internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
         /// <summary>An editor for these settings' kind of value (a text editor here).</summary>
         public virtual BaseEdit CreateEditor() { return new TextEdit(); }

@@ -7,6 +7,9 @@ namespace DevExpress.XtraEditors.Repository
     {
         private string _caption = "";
         public bool AutoWidth { get; set; }
+        /// <summary>Raised by the in-place check editor of a tree that uses these settings.</summary>
+        public event System.EventHandler CheckedChanged;
+        internal void RaiseCheckedChanged(object editor) { CheckedChanged?.Invoke(editor, System.EventArgs.Empty); }
         /// <summary>The values that stand for checked and unchecked in the edit value.</summary>
         public object ValueChecked { get; set; } = true;
         public object ValueUnchecked { get; set; } = false;

@@ -9,6 +9,8 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
         public BandedGridView(GridControl grid) : base(grid) { }
         protected override GridColumnCollection CreateColumnCollection() { return new BandedGridColumnCollection(this); }
         public override GridColumn CreateColumn() { return new BandedGridColumn(); }
+        public GridBandCollection Bands { get; } = new GridBandCollection();
+        public new BandedGridColumnCollection Columns { get { return (BandedGridColumnCollection)base.Columns; } }
         public void SetColumnWidth(GridColumn column, int width) { if (column != null) column.Width = width; }
     }
 }

@@ -78,6 +78,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowAllowEventHandler GroupRowCollapsing;
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
+        public event EventHandler<RowCellStyleEventArgs> RowCellStyle;
+        public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
+        public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }

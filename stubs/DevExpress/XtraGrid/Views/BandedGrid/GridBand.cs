@@ -1,0 +1,20 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.BandedGrid.GridBand.
+using System.Collections.Generic;
+
+namespace DevExpress.XtraGrid.Views.BandedGrid
+{
+    /// <summary>A header band over columns of a banded view.</summary>
+    public class GridBand
+    {
+        public string Name { get; set; } = "";
+        public string Caption { get; set; } = "";
+        public int VisibleIndex { get; set; }
+        public bool Visible { get; set; } = true;
+        public int Width { get; set; } = 75;
+        public object Tag { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceHeader { get; } = new DevExpress.Utils.AppearanceObject();
+        public GridBandCollection Children { get; } = new GridBandCollection();
+        /// <summary>The columns whose OwnerBand this band is.</summary>
+        public List<BandedGridColumn> Columns { get; } = new List<BandedGridColumn>();
+    }
+}
