@@ -8,6 +8,7 @@ namespace DevExpress.XtraTab
         XtraTabPage lastPage;
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
+        public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
         public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { SelectedTab = value; } }
         public int SelectedTabPageIndex { get { return SelectedIndex; } set { SelectedIndex = value; } }
         public event TabPageChangingEventHandler SelectedPageChanging;
