@@ -43,6 +43,8 @@ namespace Microsoft.Data.SqlClient
             if (Connection == null || Connection.State != ConnectionState.Open)
                 throw new InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.");
             string sql = CommandType == CommandType.StoredProcedure ? ProcedureText(CommandText) : CommandText;
+            // A batch that is only a procedure's name runs that procedure, as on SQL Server.
+            if (CommandType == CommandType.Text && Regex.IsMatch(sql, @"^\s*(?!(COMMIT|ROLLBACK|BEGIN|END)\b)[\w.\[\]]+\s*;?\s*$", RegexOptions.IgnoreCase)) sql = ProcedureText(sql.Trim().TrimEnd(';'));
             sql = TableFromProcedure(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
             string translated = TSql.Translate(sql, Connection.Database);

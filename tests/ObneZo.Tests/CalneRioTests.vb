@@ -66,4 +66,38 @@ Public Class CalneRioTests
         Assert.EndsWith("""", action)
     End Sub
 
+    <Fact>
+    Public Sub F_A_T_KLST_NewThenSave_ThroughTheJoinedButtonEvents_WritesTheRow()
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        C_Data.ExecuteSQL("INSERT INTO T_KLST (ID, KURZ, LANG, STANDART) VALUES (1, 'A', 'Alt', 1)")
+        Try
+            Using f As New F_A_T_KLST()
+                Dim m As Func(Of String, Object) = Function(n) GetType(F_A_T_KLST).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        m("bbiNeu").PerformClick()
+                        m("ucnNummer").Value = "12"
+                        m("uctKurz").Value = "B"
+                        m("uctLang").Value = "Buche"
+                        m("uccStandart").ValueChecked = True
+                        m("bbiSpeichern").PerformClick()
+                        If m("bbiSpeichern").Enabled Then m("bbiAbbrechen").PerformClick()
+                        f.Close()
+                    End Sub))
+                f.Run(False)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+
+        Dim t As DataTable = C_Data.Table("SELECT ID, NUMMER, LANG, STANDART FROM T_KLST WHERE KURZ = 'B'")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(2, CInt(t.Rows(0)("ID")))
+        Assert.Equal(12, CInt(t.Rows(0)("NUMMER")))
+        Assert.Equal("Buche", t.Rows(0)("LANG").ToString)
+        ' The new standard row takes the mark from the old one.
+        Assert.Equal(0, CInt(C_Data.Table("SELECT STANDART FROM T_KLST WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
 End Class

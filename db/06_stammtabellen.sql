@@ -1,0 +1,13 @@
+-- Master tables that 017_CalneRio's master-table forms (F_A_T_*) read and write: only the columns they use (plain T-SQL).
+CREATE TABLE T_KLST (
+    ID INT NOT NULL PRIMARY KEY,
+    NUMMER DECIMAL(9,0) NULL,
+    KURZ NVARCHAR(10) NULL,
+    LANG NVARCHAR(40) NULL,
+    IST_FSTUCK BIT NOT NULL DEFAULT 0,
+    IST_KSTUCK BIT NOT NULL DEFAULT 0,
+    LDNR DECIMAL(10,0) NULL,
+    STANDART BIT NOT NULL DEFAULT 0,
+    UNZULASSIG BIT NOT NULL DEFAULT 0
+)
+GO
