@@ -329,7 +329,7 @@ Public Class C_Data
         Return Ds
     End Function
 
-    Public Shared Function Table(NameOfStoredProc As String, ByRef Par() As SqlParameter) As DataTable
+    Public Shared Function Table(NameOfStoredProc As String, ParamArray Par() As SqlParameter) As DataTable
         ' Text starting with "SELECT " (case-insensitive, after trimming) runs as a query.
         ' Anything else is a procedure name. For example, "  select * from t" runs as text.
         If Left(Trim(NameOfStoredProc), 7).Equals("SELECT ", StringComparison.CurrentCultureIgnoreCase) Then

@@ -570,6 +570,9 @@ Public Class C_PrintXtra
 		' restores them instead of rebuilding.
 		bHeaderFooterSettings = o.ToArray
 	End Sub
+	Public Shared Sub DruckPreview(gc As GridControl, Caption As String)
+		DruckPreview(gc, Caption, 0, Nothing)
+	End Sub
 	Public Shared Sub DruckPreview(gc As GridControl, Caption As String, Orientation As Integer)
 		DruckPreview(gc, Caption, Orientation, Nothing)
 	End Sub

@@ -1,3 +1,4 @@
+Imports LanviVo.C_Position
 Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid.Views.Grid

@@ -1,3 +1,4 @@
+Imports JalviVia
 Imports LanviVo.C_Comm
 Imports MidetorLocCore.C_Loc
 Imports JalviVia.C_Layout

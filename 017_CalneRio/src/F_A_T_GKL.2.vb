@@ -1,3 +1,4 @@
+Imports LanviVo
 Partial Public Class F_A_T_GKL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -9,7 +9,7 @@ Partial Public Class F_A_T_GKL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
 
-    Private Sub RefreshGrid(ByVal pSelID As Integer)
+    Private Sub RefreshGrid(Optional ByVal pSelID As Integer = 0)
         Dim argrundLocID As Integer
         gcGKL.DataSource = C_Data.Table("midetor_T_GKL_SEL")
         With gvGKL

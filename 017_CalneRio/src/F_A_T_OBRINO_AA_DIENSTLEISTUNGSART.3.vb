@@ -1,3 +1,4 @@
+Imports LanviVo.C_Position
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid.Views.Base

@@ -1,3 +1,4 @@
+Imports JalviVia.C_PrintXtra
 Imports LanviVo
 Imports DorlaVex
 Imports JalviVia

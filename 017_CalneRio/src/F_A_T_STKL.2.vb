@@ -1,3 +1,4 @@
+Imports LanviVo.C_Position
 Imports LanviVo.C_Messages
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid

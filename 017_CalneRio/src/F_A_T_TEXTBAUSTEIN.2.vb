@@ -1,3 +1,4 @@
+Imports LanviVo.C_Position
 Imports ObraBex.C_Control
 Imports ValvaLia.C_Control_Utils
 Imports ValvaLia

@@ -9,6 +9,8 @@ namespace DevExpress.XtraEditors
     /// <summary>A panel of radio buttons, one for each item of Properties.Items; EditValue is the checked item's value.</summary>
     public class RadioGroup : Panel
     {
+        /// <summary>Properties.ReadOnly: the choice can't be changed.</summary>
+        public bool ReadOnly { get => Properties.ReadOnly; set => Properties.ReadOnly = value; }
         int selectedIndex = -1;
         bool filling;
         public RadioGroup() { Properties.Items.Changed += (s, e) => Fill(); }

@@ -121,6 +121,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Export(filePath, "\t"); }
         public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Export(filePath, options == null ? "," : options.Separator); }
         /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
+        public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {
             var row = GetRow(rowHandle);
