@@ -31,6 +31,9 @@ Public Enum ucMssgBoxTyp
     ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
     ''' </summary>
     Kritisch = Fehler
+    OKCancel = Fehler
+    allOkCancel = Fehler
+    OKabbruch = Fehler
     ErrOk = Fehler
     Err = Fehler
     Abbruch = Fehler

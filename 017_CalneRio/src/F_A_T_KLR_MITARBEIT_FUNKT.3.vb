@@ -169,7 +169,7 @@ Partial Public Class F_A_T_KLR_MITARBEIT_FUNKT
         Dim NewIns As String
 
         ' Required fields in gcMain are checked before any uniqueness query or write.
-        If c_layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
 
         If UniqueNummer() Then
             Call c_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.Critical, "", "")
