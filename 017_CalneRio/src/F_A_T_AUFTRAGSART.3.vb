@@ -10,7 +10,7 @@ Partial Public Class F_A_T_AUFTRAGSART
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
 #Region "Grid"
-    Private Sub RefreshGrid(ByVal pSelID As Integer)
+    Private Sub RefreshGrid(Optional ByVal pSelID As Integer = 0)
 
         Dim wRow As Integer
         Dim strSql As String
@@ -326,7 +326,7 @@ Partial Public Class F_A_T_AUFTRAGSART
         If bbiBearbeiten.Enabled And (bbiBearbeiten.Visibility = BarItemVisibility.Always) Then
             Dim wView As DevExpress.XtraGrid.Views.Grid.GridView = sender
             Dim wLocation As Drawing.Point = wView.GridControl.PointToClient(MousePosition)
-            Dim wHitInfo As DevExpress.XtraGrid.Views.Grid.GridHitInfo
+            Dim wHitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
             wHitInfo = wView.CalcHitInfo(wLocation)
             If wHitInfo.InRow Then
                 bbiBearbeiten.PerformClick()

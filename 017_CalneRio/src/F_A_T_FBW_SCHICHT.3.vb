@@ -115,7 +115,7 @@ Partial Public Class F_A_T_FBW_SCHICHT
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If Not LanviVo.C_Layout.RequiredCheckDX(, gcMain) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then Exit Sub
 
         'unique check
         If UniqueValue() Then

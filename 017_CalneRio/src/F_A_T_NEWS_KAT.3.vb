@@ -126,7 +126,7 @@ Partial Public Class F_A_T_NEWS_KAT
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        If RequiredCheckDX(, gcMain) = True Then
+        If RequiredCheckDX("", gcMain) = True Then
             ' A short name counts as taken only among rows with the same UNZULASSIG flag, so one
             ' blocked and one unblocked entry may share it. Any count above zero turns into True.
             If UniqueValue() = True Then
