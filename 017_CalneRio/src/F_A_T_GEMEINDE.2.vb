@@ -35,7 +35,7 @@ Partial Public Class F_A_T_GEMEINDE
     ''' pValue True is browse mode and False is edit mode. The editor group is enabled only while
     ''' editing.
     ''' </summary>
-    Private Sub EnableButtons(pValue As Boolean)
+    Private Sub EnableButtons(Optional pValue As Boolean = True)
         EnabledGroupBoxDX(Not pValue, gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' A negative row handle means no data row is focused, for example in an empty grid, so

@@ -155,7 +155,7 @@ Partial Public Class F_A_T_GEMEINDE
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         ' Checks run in this order: required fields, then number plus long name, then ID. Any
         ' failure returns with Save still enabled, so edit mode stays on.
-        If LanviVo.C_Layout.RequiredCheckDX(, gcMain) = False Then Return
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Return
         If UniqueNrLang() = True Then
             C_MssgBox.Meldung("FE-GL-83")
             uctLang.Focus() : Return
