@@ -1,3 +1,19 @@
+#if DX_STANDIN
+// DX_STANDIN: the vendor's HTML renderer is not had; the control keeps its template and shows the template's text.
+namespace DevExpress.XtraEditors {
+    public class HtmlContentControl : System.Windows.Forms.Panel {
+        public HtmlContentControl() { Appearance = new DevExpress.Utils.AppearanceObject(); HtmlTemplate = new DevExpress.Utils.Html.HtmlTemplate(); AutoScroll = true; }
+        public DevExpress.Utils.AppearanceObject Appearance { get; private set; }
+        public DevExpress.Utils.Html.HtmlTemplate HtmlTemplate { get; private set; }
+        public object HtmlImages { get; set; }
+        protected override void OnPaint(System.Windows.Forms.PaintEventArgs e) {
+            base.OnPaint(e);
+            string text = System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(HtmlTemplate.Template ?? "", "<[^>]+>", " "));
+            System.Windows.Forms.TextRenderer.DrawText(e.Graphics, text, Font, ClientRectangle, ForeColor, System.Windows.Forms.TextFormatFlags.WordBreak);
+        }
+    }
+}
+#else
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -1629,3 +1645,4 @@ namespace DevExpress.XtraEditors {
         bool IHtmlContentControl.Enabled => this.Enabled;
     }
 }
+#endif

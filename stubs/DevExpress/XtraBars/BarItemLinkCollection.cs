@@ -6,5 +6,6 @@ namespace DevExpress.XtraBars
     public class BarItemLinkCollection : List<BarItem>
     {
         public new BarItem Add(BarItem item) { base.Add(item); return item; }
+        public BarItem Add(BarItem item, string keyTip) { return Add(item); }
     }
 }

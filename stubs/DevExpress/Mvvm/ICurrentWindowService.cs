@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.Mvvm.ICurrentWindowService.
+namespace DevExpress.Mvvm
+{
+    public interface ICurrentWindowService
+    {
+        void Close();
+    }
+}

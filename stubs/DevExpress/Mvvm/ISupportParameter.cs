@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.Mvvm.ISupportParameter.
+namespace DevExpress.Mvvm
+{
+    public interface ISupportParameter
+    {
+        object Parameter { get; set; }
+    }
+}

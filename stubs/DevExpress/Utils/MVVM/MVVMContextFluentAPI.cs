@@ -1,0 +1,110 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.MVVM.MVVMContextFluentAPI.
+using System;
+using System.Linq.Expressions;
+using System.Reflection;
+using System.Windows.Forms;
+
+namespace DevExpress.Utils.MVVM
+{
+    public class MVVMContextFluentAPI<TViewModel> where TViewModel : class
+    {
+        readonly MVVMContext context;
+        internal MVVMContextFluentAPI(MVVMContext context) { this.context = context; }
+
+        public TViewModel ViewModel => context.GetViewModel<TViewModel>();
+
+        public void SetBinding<TTarget, TValue>(TTarget target, Expression<Func<TTarget, TValue>> targetPropertySelector, Expression<Func<TViewModel, TValue>> sourcePropertySelector)
+        {
+            SetBinding<TTarget, TValue, TValue>(target, targetPropertySelector, sourcePropertySelector, null, null);
+        }
+
+        public void SetBinding<TTarget, TTargetValue, TSourceValue>(TTarget target, Expression<Func<TTarget, TTargetValue>> targetPropertySelector,
+            Expression<Func<TViewModel, TSourceValue>> sourcePropertySelector, Func<TSourceValue, TTargetValue> convert = null, Func<TTargetValue, TSourceValue> convertBack = null)
+        {
+            var targetProperty = (targetPropertySelector.Body as MemberExpression)?.Member as PropertyInfo;
+            string sourceName = (sourcePropertySelector.Body as MemberExpression)?.Member.Name;
+            Func<TViewModel, TSourceValue> read = sourcePropertySelector.Compile();
+            bool busy = false, pushed = false;
+            object last = null;
+            context.AddRefresher(name =>
+            {
+                if (busy || targetProperty == null || ViewModel == null) return;
+                TSourceValue value;
+                try { value = read(ViewModel); }
+                catch (NullReferenceException) { return; }
+                if (pushed && Equals(last, value) && name != sourceName) return;
+                busy = true;
+                try
+                {
+                    object v = convert != null ? convert(value) : MVVMContext.ChangeType(value, typeof(TTargetValue));
+                    targetProperty.SetValue(target, MVVMContext.ChangeType(context.ConvertValue(v), targetProperty.PropertyType));
+                    last = value; pushed = true;
+                }
+                catch (Exception ex) when (!(ex is NullReferenceException)) { context.OnError(ex); }
+                finally { busy = false; }
+            });
+            if (targetProperty == null) return;
+            MVVMContext.HookEvent(target, targetProperty.Name + "Changed", args =>
+            {
+                if (busy || ViewModel == null) return;
+                busy = true;
+                try
+                {
+                    var tv = (TTargetValue)MVVMContext.ChangeType(targetProperty.GetValue(target), typeof(TTargetValue));
+                    object sv = convertBack != null ? convertBack(tv) : MVVMContext.ChangeType(tv, typeof(TSourceValue));
+                    MVVMContext.SetPath(sourcePropertySelector, ViewModel, sv);
+                    last = sv; pushed = true;
+                }
+                finally { busy = false; }
+            });
+        }
+
+        /// <summary>Calls action with the view-model value at once and after every change of it.</summary>
+        public void SetTrigger<TValue>(Expression<Func<TViewModel, TValue>> property, Action<TValue> triggerAction)
+        {
+            Func<TViewModel, TValue> read = property.Compile();
+            bool called = false;
+            TValue last = default(TValue);
+            context.AddRefresher(name =>
+            {
+                if (ViewModel == null) return;
+                TValue value;
+                try { value = read(ViewModel); }
+                catch (NullReferenceException) { return; }
+                if (called && Equals(last, value)) return;
+                called = true; last = value;
+                triggerAction(value);
+            });
+        }
+
+        /// <summary>Runs the command on the target's ItemClick (bar items) or Click; Enabled follows Can&lt;Method&gt;.</summary>
+        public void BindCommand(object target, Expression<Action<TViewModel>> commandSelector)
+        {
+            if (!MVVMContext.HookEvent(target, "ItemClick", a => context.Execute(commandSelector)))
+                MVVMContext.HookEvent(target, "Click", a => context.Execute(commandSelector));
+            PropertyInfo enabled = target?.GetType().GetProperty("Enabled");
+            if (enabled != null && enabled.CanWrite)
+                context.AddCommandRefresher(() => enabled.SetValue(target, context.CanExecute(commandSelector)));
+        }
+
+        public CommandFluentAPI<TViewModel> WithCommand(Expression<Action<TViewModel>> commandSelector)
+        {
+            return new CommandFluentAPI<TViewModel>(context, MVVMContext.CommandMethod(commandSelector));
+        }
+
+        public EventFluentAPI<TViewModel, TEventArgs> WithEvent<TEventArgs>(object source, string eventName) where TEventArgs : EventArgs
+        {
+            return new EventFluentAPI<TViewModel, TEventArgs>(context, source, eventName);
+        }
+
+        public SourceEventFluentAPI<TViewModel, TSource, TEventArgs> WithEvent<TSource, TEventArgs>(TSource source, string eventName) where TEventArgs : EventArgs
+        {
+            return new SourceEventFluentAPI<TViewModel, TSource, TEventArgs>(context, source, eventName);
+        }
+
+        public KeyFluentAPI<TViewModel> WithKey(Control source, Keys key)
+        {
+            return new KeyFluentAPI<TViewModel>(context, source, key);
+        }
+    }
+}

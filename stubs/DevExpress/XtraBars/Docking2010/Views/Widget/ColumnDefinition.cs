@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.Widget.ColumnDefinition.
+using System.ComponentModel;
+
+namespace DevExpress.XtraBars.Docking2010.Views.Widget
+{
+    /// <summary>One track of a widget view's table layout.</summary>
+    public class ColumnDefinition : ISupportInitialize
+    {
+        public int Length { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+}

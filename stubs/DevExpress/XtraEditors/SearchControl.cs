@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.SearchControl.
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    /// <summary>A search box for a client control.</summary>
+    public class SearchControl : ButtonEdit
+    {
+        protected override RepositoryItemTextEdit CreateProperties() { return new RepositoryItemSearchControl(); }
+        public new RepositoryItemSearchControl Properties { get { return (RepositoryItemSearchControl)base.Properties; } }
+        public object Client { get { return Properties.Client; } set { Properties.Client = value; } }
+    }
+}
