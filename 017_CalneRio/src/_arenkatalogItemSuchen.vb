@@ -146,6 +146,17 @@ End Class
 
 Partial Public Class MsgBoxService
     Implements DevExpress.Mvvm.IMessageBoxService
+    Public Function Show(messageBoxText As String, caption As String, button As MessageButton, icon As MessageIcon, defaultResult As MessageResult) As MessageResult Implements DevExpress.Mvvm.IMessageBoxService.Show
+        ' Show is called by ShowInfo, ShowError and ShowConfirm below.
+        Dim buttons = If(button = MessageButton.YesNo, MessageBoxButtons.YesNo, If(button = MessageButton.OKCancel, MessageBoxButtons.OKCancel, If(button = MessageButton.YesNoCancel, MessageBoxButtons.YesNoCancel, MessageBoxButtons.OK)))
+        Select Case DevExpress.XtraEditors.XtraMessageBox.Show(messageBoxText, caption, buttons)
+            Case DialogResult.Yes : Return MessageResult.Yes
+            Case DialogResult.No : Return MessageResult.No
+            Case DialogResult.OK : Return MessageResult.OK
+            Case DialogResult.Cancel : Return MessageResult.Cancel
+        End Select
+        Return defaultResult
+    End Function
     ''' <summary>
     ''' The result of Show is discarded because only OK can be chosen.
     ''' </summary>

@@ -66,4 +66,13 @@ Public Class CalneRioTests
         Assert.EndsWith("""", action)
     End Sub
 
+    <Fact>
+    Public Sub BooleanToCheckStateConverter_maps_only_Checked_back_to_True()
+        Dim conv = BooleanToCheckStateConverter.DefValue
+        Assert.Equal(Windows.Forms.CheckState.Checked, conv.Convert(True))
+        Assert.Equal(Windows.Forms.CheckState.Unchecked, conv.Convert(False))
+        Assert.False(conv.ConvertBack(Windows.Forms.CheckState.Indeterminate))
+        Assert.True(conv.ConvertBack(Windows.Forms.CheckState.Checked))
+    End Sub
+
 End Class

@@ -25,6 +25,8 @@ namespace DevExpress.Utils
         }
         public int IndexOf(SvgImage image) => images.IndexOf(image);
         public void Add(string key, SvgImage image) { keys.Add(key); images.Add(image); }
+        /// <summary>An image of the vendor's image gallery ("image://svgimages/..."), which is not had here: it stays blank.</summary>
+        public void Add(string key, string galleryUri) { Add(key, new SvgImage()); }
         public void Add(string key, string resourceName, string assemblyName)
         {
             SvgImage image = null;

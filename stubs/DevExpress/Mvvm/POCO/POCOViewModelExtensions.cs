@@ -23,11 +23,6 @@ namespace DevExpress.Mvvm.POCO
             MVVMContext.FindContext(viewModel)?.RefreshCommands();
         }
 
-        public static void RaiseCanExecuteChanged<T, TResult>(this T viewModel, Expression<Func<T, TResult>> methodExpression)
-        {
-            MVVMContext.FindContext(viewModel)?.RefreshCommands();
-        }
-
         static TService FindService<TService>(object viewModel) where TService : class
         {
             TService found = (viewModel as ViewModelBase)?.LocalServices.GetService<TService>();
