@@ -36,6 +36,8 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection PageHeaderItemLinks { get; } = new BarItemLinkCollection();
         public RibbonControlStyle RibbonStyle { get; set; }
+        /// <summary>The floating mini toolbars of the ribbon (kept, not shown).</summary>
+        public System.Collections.Generic.List<RibbonMiniToolbar> MiniToolbars { get; } = new System.Collections.Generic.List<RibbonMiniToolbar>();
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         public RibbonQuickAccessToolbar Toolbar { get; } = new RibbonQuickAccessToolbar();
