@@ -26,8 +26,6 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.CheckStyles CheckStyle { get; set; }
         public System.Drawing.Image PictureChecked { get; set; }
         public System.Drawing.Image PictureUnchecked { get; set; }
-        /// <summary>Raised by the in-place check editor when its check state changes.</summary>
-        public event System.EventHandler CheckedChanged;
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
     }
 }
