@@ -11,6 +11,17 @@ Imports LanviVo
 ''' </summary>
 Public Class C_File
 
+    ''' <summary>True when another process holds the file open (it can't be opened exclusively); False for a file not there.</summary>
+    Public Shared Function IsFileInUse(ByVal pFileName As String) As Boolean
+        If Not File.Exists(pFileName) Then Return False
+        Try
+            File.Open(pFileName, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+            Return False
+        Catch ex As IOException
+            Return True
+        End Try
+    End Function
+
     Public Shared Function CheckFileSize(ByRef strFilePath As String) As Boolean
         Dim intMaxSize As Integer = C_Optionen.GetNumber("MAX_FILE_SIZE")
         If intMaxSize = 0 Then intMaxSize = 20

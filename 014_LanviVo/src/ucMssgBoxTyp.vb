@@ -69,4 +69,11 @@ Public Enum ucMssgBoxTyp
     bbsJaNein = Sicher
     MsgboxYesNo = Sicher
     [ReadOnly] = Info
+    ''' <summary>
+    ''' Names the address tabs pass: Disk is the plain OK button, added to an icon type.
+    ''' </summary>
+    Disk = 0
+    MssgBoxError = Fehler
+    OK_Information = Info
+    YesNo_Warning = Sicher
 End Enum

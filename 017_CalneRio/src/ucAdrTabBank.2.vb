@@ -233,4 +233,9 @@ Partial Public Class ucAdrTabBank
             Return False
         End If
     End Function
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub jc(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

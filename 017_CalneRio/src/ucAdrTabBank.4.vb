@@ -199,8 +199,8 @@ Partial Public Class ucAdrTabBank
 
         ' Right pads with leading zeros and keeps only the rightmost digits of longer input. For
         ' example, "123456" for DE becomes "0000123456".
-        pstrKontoNr = Right(New String("0", lngKtoNrLaenge) & pstrKontoNr, lngKtoNrLaenge)
-        pstrBLZ = Right(New String("0", lngBLZLaenge) & pstrBLZ, lngBLZLaenge)
+        pstrKontoNr = Strings.Right(New String("0", lngKtoNrLaenge) & pstrKontoNr, lngKtoNrLaenge)
+        pstrBLZ = Strings.Right(New String("0", lngBLZLaenge) & pstrBLZ, lngBLZLaenge)
         ' BBAN followed by the country code and "00" is the mod-97 check input for the check
         ' digits.
         Dim pstrIBAN_BBAN As String = pstrBLZ & pstrKontoNr & pstrNationIso & "00"
@@ -225,7 +225,7 @@ Partial Public Class ucAdrTabBank
 
         ' The check value lies between 2 and 98. The padding turns 7 into "07".
         Dim pstrPruefziffer As String = 98 - lngReminder
-        pstrPruefziffer = Right("00" & pstrPruefziffer.ToString, 2) 'aufeine 2 stellige Zahl erweitern
+        pstrPruefziffer = Strings.Right("00" & pstrPruefziffer.ToString, 2) 'aufeine 2 stellige Zahl erweitern
 
         ' Returns the IBAN without grouping.
         Return pstrNationIso & pstrPruefziffer & pstrBLZ & pstrKontoNr

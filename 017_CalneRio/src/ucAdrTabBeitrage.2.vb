@@ -312,4 +312,9 @@ Partial Public Class ucAdrTabBeitrage
 
     End Function
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub ActionRefreshData(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -145,4 +145,9 @@ Partial Public Class ucAdrTabBelege
     Public Sub ValueData() Implements IAdrTabControls.ValueData
     End Sub
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub OnAddonExecuted(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -383,7 +383,7 @@ Partial Public Class ucAdrTabDokumente
     End Sub
 
     Private Sub bbiEmail_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiEmail.ItemClick
-        Dim _strTempPath As String = C_SharedData.WindowsTempPath()
+        Dim _strTempPath As String = C_SharedData.WindowsTempPath
         If _strTempPath = "" Or Directory.Exists(_strTempPath) = False Then
             C_MssgBox.Meldung("FE-GL-47{" & _strTempPath & "}", ucMssgBoxTyp.Critical, "", "")
             Exit Sub
@@ -554,7 +554,7 @@ Partial Public Class ucAdrTabDokumente
         ' the write; the e-mail action relies on this for its missing list.
         FileName = ""
 
-        Dim strTempPath As String = C_SharedData.WindowsTempPath()
+        Dim strTempPath As String = C_SharedData.WindowsTempPath
         If strTempPath = "" Or Directory.Exists(strTempPath) = False Then
             C_MssgBox.Meldung("FE-GL-47{" & strTempPath & "}", ucMssgBoxTyp.Critical, "", "")
             Exit Function
@@ -641,4 +641,9 @@ Partial Public Class ucAdrTabDokumente
 
 #End Region
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub jl()
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -466,14 +466,14 @@ Partial Class ucAdrTabFoerderung
         ' sccForderung.Panel1
         ' 
         sccForderung.Panel1.Controls.Add(gcFoerderung)
-        sccForderung.Panel1.MinSize = 100
+        sccForderung.Panel1MinSize = 100
         sccForderung.Panel1.Text = "Panel1"
         ' 
         ' sccForderung.Panel2
         ' 
         sccForderung.Panel2.Controls.Add(gcFoerderungPlatz)
         sccForderung.Panel2.Controls.Add(gcLeistKalkul)
-        sccForderung.Panel2.MinSize = 450
+        sccForderung.Panel2MinSize = 450
         sccForderung.Panel2.Text = "Panel2"
         sccForderung.Size = New Size(723, 493)
         sccForderung.SplitterPosition = 162

@@ -293,4 +293,9 @@ Partial Public Class ucAdrTabGemarkung
 
     End Function
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub kc(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -365,7 +365,7 @@ Partial Class ucAdrTabGemarkung
         ' 
         sccGemarkung.Panel1.Controls.Add(gcGemarkungControls)
         sccGemarkung.Panel1.Controls.Add(gcGemarkung)
-        sccGemarkung.Panel1.MinSize = 370
+        sccGemarkung.Panel1MinSize = 370
         sccGemarkung.Panel1.Text = "Panel1"
         ' 
         ' sccGemarkung.Panel2

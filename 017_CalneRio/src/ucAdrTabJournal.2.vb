@@ -255,4 +255,9 @@ Partial Public Class ucAdrTabJournal
         C_Position.SaveUctDX(Me, New DevExpress.XtraGrid.GridControl() {gcJournal})
         Return True
     End Function
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub RefreshAfterAddon(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -488,4 +488,9 @@ Partial Public Class ucAdrTabLohn
         RaiseEvent OnButtonCancelEditClick()
     End Sub
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub GetLockedFields(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -411,4 +411,9 @@ Partial Public Class ucAdrTabZugeordAdr
     Private Function bbiBearbeitenEnabled() As Boolean
         Return Me.bbiBearbeiten.Enabled = True AndAlso Me.IsReadOnly = False AndAlso Me.gvZuadr.FocusedRowHandle >= 0
     End Function
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub le(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -6,5 +6,7 @@ namespace DevExpress.Skins
         public const string ReadOnly = "ReadOnly";
         public const string DisabledControl = "DisabledControl";
         public const string Highlight = "Highlight";
-    }
+            /// <summary>The colour for critical text; skins are not rebuilt, so plain red.</summary>
+        public static System.Drawing.Color GetCriticalColor(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel) { return System.Drawing.Color.Red; }
+}
 }

@@ -12,5 +12,9 @@ namespace DevExpress.XtraBars
         public bool ActAsDropDown { get; set; }
         /// <summary>The pressed state of a check-style button.</summary>
         public bool Down { get; set; }
-    }
+            public BarButtonItem() { }
+        /// <summary>An item with a caption, added to the manager's items.</summary>
+        public BarButtonItem(BarManager manager, string caption) { Caption = caption; if (manager != null) manager.Items.Add(this); }
+        public BarButtonItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager, string caption) { Caption = caption; if (manager != null && manager.Ribbon != null) manager.Ribbon.Items.Add(this); }
+}
 }

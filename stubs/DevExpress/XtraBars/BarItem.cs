@@ -50,5 +50,7 @@ namespace DevExpress.XtraBars
         {
             if (Enabled) ItemClick?.Invoke(this, new ItemClickEventArgs(this, null));
         }
-    }
+            /// <summary>The tooltip of the item's button.</summary>
+        public string Hint { get => Strip.ToolTipText; set => Strip.ToolTipText = value; }
+}
 }

@@ -8,5 +8,6 @@ namespace DevExpress.XtraBars
     {
         public Image LargeImage { get; set; }
         public int LargeImageIndex { get; set; } = -1;
-    }
+            public DevExpress.Utils.DxImageUri ImageUri { get; } = new DevExpress.Utils.DxImageUri();
+}
 }

@@ -5,6 +5,6 @@ namespace DevExpress.XtraBars
 {
     public class BarStaticItem : BarItem
     {
-        public AppearanceObject ItemAppearance { get; } = new AppearanceObject();
+        public BarItemAppearances ItemAppearance { get; } = new BarItemAppearances();
     }
 }

@@ -37,5 +37,14 @@ namespace DevExpress.XtraEditors
             BeginInvokeIfHandle(() => ItemCheck?.Invoke(this, new DevExpress.XtraEditors.Controls.ItemCheckEventArgs(index, state)));
         }
         void BeginInvokeIfHandle(Action a) { if (IsHandleCreated) BeginInvoke(a); else a(); }
-    }
+            protected override ListBox.ObjectCollection CreateItemCollection() { return new CheckedListBoxItemList(this); }
+        public new CheckedListBoxItemList Items { get { return (CheckedListBoxItemList)base.Items; } }
+        /// <summary>The items of the list; Add also takes an item with its check state.</summary>
+        public class CheckedListBoxItemList : CheckedListBox.ObjectCollection
+        {
+            public CheckedListBoxItemList(CheckedListBoxControl owner) : base(owner) { }
+            /// <summary>Adds an item checked or not; a list box item is always enabled, so enabled is not kept.</summary>
+            public int Add(object item, CheckState check, bool enabled) { return Add(item, check); }
+        }
+}
 }

@@ -12,5 +12,11 @@ namespace DevExpress.XtraEditors
             set { Orientation = value ? Orientation.Vertical : Orientation.Horizontal; }
         }
         public int SplitterPosition { get { return SplitterDistance; } set { if (value > 0) SplitterDistance = value; } }
-    }
+            /// <summary>Which panels show; the other one is collapsed.</summary>
+        public SplitPanelVisibility PanelVisibility
+        {
+            get { return Panel1Collapsed ? SplitPanelVisibility.Panel2 : Panel2Collapsed ? SplitPanelVisibility.Panel1 : SplitPanelVisibility.Both; }
+            set { Panel1Collapsed = value == SplitPanelVisibility.Panel2; Panel2Collapsed = value == SplitPanelVisibility.Panel1; }
+        }
+}
 }

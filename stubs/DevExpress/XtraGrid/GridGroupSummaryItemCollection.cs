@@ -5,5 +5,6 @@ namespace DevExpress.XtraGrid
 {
     public class GridGroupSummaryItemCollection : Collection<GridSummaryItem>
     {
-    }
+            public void AddRange(GridSummaryItem[] items) { foreach (var i in items) Add(i); }
+}
 }

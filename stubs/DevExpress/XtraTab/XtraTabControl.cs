@@ -26,5 +26,14 @@ namespace DevExpress.XtraTab
             lastPage = SelectedTabPage;
             SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, lastPage));
         }
-    }
+            /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
+        public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
+        /// <summary>Where the headers stand, as the TabControl's Alignment.</summary>
+        public TabHeaderLocation HeaderLocation
+        {
+            get { return (TabHeaderLocation)(int)Alignment; }
+            set { Alignment = (TabAlignment)(int)value; }
+        }
+        public new XtraTabPageCollection TabPages { get { return new XtraTabPageCollection(this); } }
+}
 }

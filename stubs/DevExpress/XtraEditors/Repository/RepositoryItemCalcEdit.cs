@@ -4,5 +4,7 @@ namespace DevExpress.XtraEditors.Repository
     /// <summary>Settings of a number editor; the calculator drop-down is not rebuilt.</summary>
     public class RepositoryItemCalcEdit : RepositoryItemPopupBase
     {
-    }
+            public event System.EventHandler ValueChanged;
+        internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
+}
 }

@@ -44,5 +44,8 @@ namespace DevExpress.XtraEditors.Repository
         }
 
         internal void RaiseCloseUp(object sender, CloseUpEventArgs e) { CloseUp?.Invoke(sender, e); }
-    }
+            public bool SelectAllItemVisible { get; set; } = true;
+        public event EventHandler Popup;
+        internal void RaisePopup(object sender) { Popup?.Invoke(sender, EventArgs.Empty); }
+}
 }

@@ -84,5 +84,8 @@ namespace DevExpress.XtraGrid.Columns
         }
 
         void Changed() { if (View != null) View.LayoutChanged(); }
-    }
+            public string ToolTip { get; set; } = "";
+        public System.Drawing.StringAlignment ImageAlignment { get; set; }
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+}
 }

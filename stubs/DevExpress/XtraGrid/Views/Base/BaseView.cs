@@ -43,5 +43,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void RestoreLayoutFromStream(Stream stream) { RestoreLayoutCore(XDocument.Load(stream).Root); }
         public void RestoreLayoutFromStream(Stream stream, OptionsLayoutBase options) { RestoreLayoutFromStream(stream); }
         public void RestoreLayoutFromXml(string xmlFile) { RestoreLayoutCore(XDocument.Load(xmlFile).Root); }
-    }
+            /// <summary>Whether the grid's focused view is this one.</summary>
+        public bool IsFocusedView { get { return GridControl != null && ReferenceEquals(GridControl.FocusedView, this); } }
+}
 }

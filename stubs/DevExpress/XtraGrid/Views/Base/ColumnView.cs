@@ -184,6 +184,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public string ActiveFilterString
         {
             get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
+            set { if (string.IsNullOrEmpty(value)) ActiveFilterCriteria = null; else ActiveFilterCriteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(value); }
         }
         public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
         DevExpress.Data.Filtering.CriteriaOperator viewCriteria;
@@ -242,5 +243,11 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             finally { EndUpdate(); }
         }
-    }
+            /// <summary>Writes a cell of a data row, the column named by its field.</summary>
+        public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
+        /// <summary>Whether the view's cells can be edited (OptionsBehavior.Editable of a grid view).</summary>
+        public virtual bool Editable { get { return true; } }
+        /// <summary>Redraws the rows from the data source.</summary>
+        public void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
+}
 }

@@ -14,5 +14,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public NewItemRowPosition NewItemRowPosition { get; set; } = NewItemRowPosition.None;
         public bool ShowViewCaption { get; set; }
         public DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode ShowFilterPanelMode { get; set; }
-    }
+            public bool ShowColumnHeaders { get; set; } = true;
+        public bool ShowIndicator { get; set; } = true;
+}
 }

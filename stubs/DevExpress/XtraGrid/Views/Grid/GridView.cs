@@ -101,5 +101,18 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             if (OptionsLayout.Columns.StoreLayout) base.RestoreLayoutCore(root);
         }
-    }
+            public override bool Editable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
+        public GridOptionsFilter OptionsFilter { get; } = new GridOptionsFilter();
+        /// <summary>The index of the named child relation of the row's table; -1 when it has none.</summary>
+        public int GetRelationIndex(int rowHandle, string relationName)
+        {
+            var drv = GetRow(rowHandle) as System.Data.DataRowView;
+            if (drv == null) return -1;
+            var rels = drv.Row.Table.ChildRelations;
+            for (int i = 0; i < rels.Count; i++) if (rels[i].RelationName == relationName) return i;
+            return -1;
+        }
+        /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
+        public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
+}
 }

@@ -5,5 +5,6 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         /// <summary>Whether a saved layout holds the columns' position, width and visibility.</summary>
         public bool StoreLayout { get; set; } = true;
-    }
+            public bool StoreAllOptions { get; set; }
+}
 }

@@ -4,11 +4,9 @@ using System.Windows.Forms;
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
     /// <summary>A widget document: the control it shows, maximized or not.</summary>
-    public class Document : System.ComponentModel.Component
+    public class Document : BaseDocument
     {
-        public Control Control { get; set; }
         public Control MaximizedControl { get; set; }
-        public string Caption { get; set; }
         public DocumentManager Manager { get; set; }
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;

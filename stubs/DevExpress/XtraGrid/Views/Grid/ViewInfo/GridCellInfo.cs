@@ -10,5 +10,6 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridColumn Column { get; }
         public int RowHandle { get; }
         public BaseEditViewInfo ViewInfo { get; } = new BaseEditViewInfo();
-    }
+            public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+}
 }

@@ -1,0 +1,11 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.BaseDocument.
+namespace DevExpress.XtraBars.Docking2010.Views
+{
+    /// <summary>A document of a view: its caption and the control it shows.</summary>
+    public class BaseDocument : System.ComponentModel.Component
+    {
+        public System.Windows.Forms.Control Control { get; set; }
+        public string Caption { get; set; }
+        public string ControlName { get; set; }
+    }
+}
