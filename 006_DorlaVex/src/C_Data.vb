@@ -338,6 +338,14 @@ Public Class C_Data
             Return Table(CommandType.StoredProcedure, NameOfStoredProc, Par)
         End If
     End Function
+    ''' <summary>
+    ''' The same, with the parameters listed one by one, as the address tabs call it.
+    ''' </summary>
+    Public Shared Function Table(NameOfStoredProc As String, Par1 As SqlParameter, ParamArray ParMore() As SqlParameter) As DataTable
+        Dim Par As New List(Of SqlParameter) From {Par1}
+        Par.AddRange(ParMore)
+        Return Table(NameOfStoredProc, Par.ToArray())
+    End Function
     Public Shared Function Table(strSQL As String) As DataTable
         Return Table(CommandType.Text, strSQL, Array.Empty(Of SqlParameter))
     End Function

@@ -15,6 +15,8 @@ Imports JalviVia
 Imports DevExpress.Utils
 Imports DevExpress.XtraLayout.Utils
 Imports DevExpress.LookAndFeel
+Imports WfpNGgen.C_Selection
+Imports WfpNGgen.C_Gen
 
 Partial Public Class F_Adr_Suchen
     Inherits RibbonForm

@@ -10,6 +10,9 @@ Imports CalbeTra
 Imports JalviVia
 Imports DorlaVex
 Imports MidetorNGgen
+Imports LanviVo.C_Position
+Imports JalviVia.C_PrintXtra
+Imports ValvaLia.C_Focus
 
 Partial Public Class F_Adr_Suchen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -355,4 +355,9 @@ Partial Public Class ucAdrTabFoerderung
 
     End Sub
 
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub ActionAfterAddonExecuted()
+        RefreshData(IdItem)
+    End Sub
 End Class
