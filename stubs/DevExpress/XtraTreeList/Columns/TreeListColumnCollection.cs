@@ -6,6 +6,8 @@ namespace DevExpress.XtraTreeList.Columns
 {
     public class TreeListColumnCollection : Collection<TreeListColumn>
     {
+        public void AddRange(TreeListColumn[] columns) { foreach (var c in columns) Add(c); }
+
         /// <summary>The column of that name, else of that field name; Nothing if none.</summary>
         public TreeListColumn this[string fieldName]
         {

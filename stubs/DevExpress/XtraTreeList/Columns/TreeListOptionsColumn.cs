@@ -1,0 +1,11 @@
+// Stand-in for the DevExpress library: DevExpress.XtraTreeList.Columns.TreeListOptionsColumn.
+namespace DevExpress.XtraTreeList.Columns
+{
+    public class TreeListOptionsColumn
+    {
+        public bool AllowEdit { get; set; } = true;
+        public bool AllowMove { get; set; } = true;
+        public bool AllowSort { get; set; } = true;
+        public bool ReadOnly { get; set; }
+    }
+}

@@ -1,0 +1,19 @@
+// Stand-in for the DevExpress library: DevExpress.XtraTreeList.GetCustomNodeCellEditEventArgs.
+using System;
+using DevExpress.XtraEditors.Repository;
+using DevExpress.XtraTreeList.Columns;
+using DevExpress.XtraTreeList.Nodes;
+
+namespace DevExpress.XtraTreeList
+{
+    public class GetCustomNodeCellEditEventArgs : EventArgs
+    {
+        public GetCustomNodeCellEditEventArgs(TreeListColumn column, TreeListNode node, RepositoryItem item)
+        {
+            Column = column; Node = node; RepositoryItem = item;
+        }
+        public TreeListColumn Column { get; }
+        public TreeListNode Node { get; }
+        public RepositoryItem RepositoryItem { get; set; }
+    }
+}
