@@ -66,7 +66,7 @@ Public Class C_Adr
         Dim F_AdrControl As DevExpress.XtraEditors.XtraUserControl = Nothing
 
         Dim locCol As Collection = C_Loc.LoadColString(1, "205,311")
-        Dim AdrKatList = C_AdrItemKategorie.GetAdrKategorie(pIdAdr)
+        Dim AdrKatList = C_AdrItemKategorie.GetAdrKategorie(pIdAdr, "")
         Dim AdrKatCheckOk = True
         Select Case pAdrTab
             Case TabAnspr, "xtpAnsprech"
@@ -361,7 +361,7 @@ Public Class C_Adr
 
     End Sub
 
-    Public Shared Function ExecuteCustomAddon(mainForm As System.Windows.Forms.Control, pIdAdr As Integer, pTag As String, pAction As String, pGV As GridView) As Boolean
+    Public Shared Function ExecuteCustomAddon(mainForm As System.Windows.Forms.Control, pIdAdr As Integer, pTag As String, pAction As String, Optional pGV As GridView = Nothing) As Boolean
         Dim FromAction = New C_FormAction(mainForm)
         Return FromAction.ExecuteCustomAddOn("F_Adresse", pAction,
                                              FormActionParameter.FillParamters(pTag, CStr(pIdAdr), pGV))

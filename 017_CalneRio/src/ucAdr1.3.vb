@@ -15,6 +15,7 @@ Imports CalneRioEditor
 Imports GMap.NET
 
 Imports System.Data.SqlTypes
+Imports ADR = AddressItemBase
 
 
 Partial Public Class ucAdr1
@@ -28,7 +29,7 @@ Partial Public Class ucAdr1
             Return 0
         End If
 
-        If Not LanviVo.C_Layout.RequiredCheckDX(, gcAdresse1) Then
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcAdresse1) Then
             Return 0
         End If
 

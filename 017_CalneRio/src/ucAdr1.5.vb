@@ -280,7 +280,7 @@ Partial Public Class ucAdr1
         Dim mySuchbegriff As String = GetKiSuchbegriff()
         If mySuchbegriff = "" Then Return
         If mySuchbegriff = m_AiToastTerm Then Return
-        If C_FormAction.AIAdrPrefillAvailable Is Nothing OrElse Not C_FormAction.AIAdrPrefillAvailable() Then Return
+        If C_FormAction.AIAdrPrefillAvailable Is Nothing OrElse Not C_FormAction.AIAdrPrefillAvailable.Invoke() Then Return
 
         ' The term is stored before the toast shows, so a second Leave event right after does not
         ' offer it twice.

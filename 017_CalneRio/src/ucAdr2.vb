@@ -9,9 +9,9 @@ Imports LanviVo.C_SharedData
 Imports CalbeTra.MySharedFunctions
 Imports JalviVia.C_Layout
 Imports JalviVia.C_GridDX
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports DorlaVex.C_Data
-Imports MidetorNGgen.C_Selection
+Imports WfpNGgen.C_Selection
 
 Public Class ucAdr2
     Implements IAdrTabControls

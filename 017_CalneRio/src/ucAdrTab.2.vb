@@ -497,4 +497,9 @@ Partial Public Class ucAdrTab
             RefreshData(IdAdr)
         End If
     End Sub
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub iv(ByVal AddonID As Integer)
+        RefreshData(IdAdr)
+    End Sub
 End Class

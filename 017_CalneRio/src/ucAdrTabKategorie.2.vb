@@ -200,4 +200,9 @@ Partial Public Class ucAdrTabKategorie
     Public Function ActionDelete() As Boolean Implements IAdrTabControls.ActionDelete
         Return False
     End Function
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub kk(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class
