@@ -76,4 +76,6 @@ Public Enum ucMssgBoxTyp
     MssgBoxError = Fehler
     OK_Information = Info
     YesNo_Warning = Sicher
+    ucInformation = Info
+    ucCritical = Fehler
 End Enum

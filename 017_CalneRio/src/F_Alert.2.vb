@@ -112,7 +112,7 @@ Partial Public Class F_Alert
 
         RefreshAlertGrid()
 
-        LoadFormDX(Me)
+        C_Position.LoadFormDX(Me)
 
         bolRun = False
 
@@ -149,7 +149,7 @@ Partial Public Class F_Alert
 
             Else
                 Dim strId As String = ""
-                If GridHelp(Me, colString("4140"), strId, strSql) = False Then GoTo next_
+                If C_Position.GridHelp(Me, colString("4140"), strId, strSql) = False Then GoTo next_
 
                 pId_Alert = strId
 

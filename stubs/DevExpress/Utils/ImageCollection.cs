@@ -20,5 +20,7 @@ namespace DevExpress.Utils
             get { return new ImageCollectionStreamer(Images.ToArray()); }
             set { Images.Clear(); if (value != null) Images.AddRange(value.Images); }
         }
-    }
+            /// <summary>Adds an image under a key name.</summary>
+        public void AddImage(System.Drawing.Image image, string name) { Images.Add(image); Images.SetKeyName(Images.Count - 1, name); }
+}
 }

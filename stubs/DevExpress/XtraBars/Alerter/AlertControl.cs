@@ -17,9 +17,13 @@ namespace DevExpress.XtraBars.Alerter
         public event AlertFormLoadEventHandler FormLoad;
         public event AlertClickEventHandler AlertClick;
 
+        /// <summary>The alert windows now open, oldest first.</summary>
+        public System.Collections.Generic.List<AlertFormCore> AlertFormList { get; } = new System.Collections.Generic.List<AlertFormCore>();
         public void Show(Form owner, AlertInfo info)
         {
             var form = new AlertForm(info);
+            AlertFormList.Add(form);
+            form.FormClosed += (s, e) => AlertFormList.Remove(form);
             form.Load += (s, e) => FormLoad?.Invoke(this, new AlertFormLoadEventArgs(form));
             foreach (Control c in form.Controls)
                 c.Click += (s, e) => AlertClick?.Invoke(this, new AlertClickEventArgs(info, form));

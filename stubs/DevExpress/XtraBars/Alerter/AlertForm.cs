@@ -4,11 +4,12 @@ using System.Windows.Forms;
 namespace DevExpress.XtraBars.Alerter
 {
     /// <summary>The toast window: a small borderless form with the message's caption and text.</summary>
-    public class AlertForm : Form
+    public class AlertForm : AlertFormCore
     {
         public AlertForm(AlertInfo info)
         {
             Info = info;
+            AlertInfo = info;
             FormBorderStyle = FormBorderStyle.FixedToolWindow;
             ShowInTaskbar = false;
             TopMost = true;

@@ -10,6 +10,8 @@ namespace DevExpress.XtraBars.Alerter
         {
             Caption = caption; Text = text; HotTrackedText = hotTrackedText; Image = image;
         }
+        public AlertInfo(string caption, string text, bool autoCloseFormOnClick) : this(caption, text) { AutoCloseFormOnClick = autoCloseFormOnClick; }
+        public bool AutoCloseFormOnClick { get; set; }
         public string Caption { get; set; }
         public string Text { get; set; }
         public string HotTrackedText { get; set; }

@@ -19,5 +19,12 @@ namespace DevExpress.XtraBars.Ribbon
         /// <summary>Raised when the caption button of the group is clicked.</summary>
         public event RibbonPageGroupEventHandler CaptionButtonClick;
         public void PerformCaptionButtonClick() { CaptionButtonClick?.Invoke(this, new RibbonPageGroupEventArgs(this)); }
-    }
+            bool enabled = true;
+        /// <summary>Enables or disables the group's items together.</summary>
+        public bool Enabled
+        {
+            get { return enabled; }
+            set { enabled = value; foreach (var link in ItemLinks) if (link is BarItem item) item.Enabled = value; }
+        }
+}
 }

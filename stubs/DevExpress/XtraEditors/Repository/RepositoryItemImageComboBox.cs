@@ -8,5 +8,7 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemImageComboBox : RepositoryItemComboBox
     {
-    }
+            /// <summary>The images the items show (an ImageCollection or ImageList); kept, the items are drawn as text.</summary>
+        public object SmallImages { get; set; }
+}
 }
