@@ -882,6 +882,11 @@ Public Class C_Map
 
     End Function
 
+    ''' <summary>Keeps the user's choice to show the map tooltips (the map's TooltipVisibilityChanged passes it).</summary>
+    Public Shared Function SetMapTooltips(bolvalue As Boolean) As Boolean
+        Return SetTooltipVisibility(bolvalue)
+    End Function
+
     Public Shared Function SetUserMapProvider(provider As GMap.NET.MapProviders.GMapProvider) As Boolean
 
         Call C_Data.ExecuteSQL("UPDATE USERS SET GMAP_PROVIDER = '" & provider.MapTag & "' WHERE ID=0" & C_SharedData.ID_User)

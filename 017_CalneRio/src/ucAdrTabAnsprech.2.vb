@@ -350,4 +350,9 @@ Partial Public Class ucAdrTabAnsprech
     End Sub
 
 #End Region
+
+    ''' <summary>After a custom add-on ran, the tab reloads its data, which the add-on may have changed.</summary>
+    Private Sub RunCustomActionSelection(ByVal AddonID As Integer)
+        RefreshData(IdItem)
+    End Sub
 End Class

@@ -88,7 +88,7 @@ Partial Public Class ucAdrTabAnsprech
         Dim pWhere As String = ""
         ' The FROM and WHERE parts are built from pFrom and pWhere after this call. WHERE is
         ' always written, so pWhere must hold a condition.
-        Call C_Selection.MainFromWhere(WrkTable:="ADR_HELP", pFrom, pWhere, ID_ACL)
+        Call C_Selection.MainFromWhere(NodeTag:="ADR_HELP", pFrom, pWhere, ID_ACL)
 
         ' Placeholders {0} to {6} take the captions for keys 1000, 1003 and 1006 to 1010, in that
         ' order. ADR.ID stays the first column without a caption.
@@ -184,9 +184,9 @@ Partial Public Class ucAdrTabAnsprech
     End Sub
 
     Private Sub bbiPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
-        Call C_PrintXtra.DruckPreview(PrintControl:=gcAnsprch,
-                                      AnzahlSpalten:=1,
-                                      Title:=Text & "      ")
+        Call C_PrintXtra.DruckPreview(gc:=gcAnsprch,
+                                      Orientation:=1,
+                                      Caption:=Text & "      ")
     End Sub
 
     Private Sub bbiAlert_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAlert.ItemClick
