@@ -329,7 +329,7 @@ Public Class C_Data
         Return Ds
     End Function
 
-    Public Shared Function Table(NameOfStoredProc As String, ByRef Par() As SqlParameter) As DataTable
+    Public Shared Function Table(NameOfStoredProc As String, ParamArray Par() As SqlParameter) As DataTable
         ' Text starting with "SELECT " (case-insensitive, after trimming) runs as a query.
         ' Anything else is a procedure name. For example, "  select * from t" runs as text.
         If Left(Trim(NameOfStoredProc), 7).Equals("SELECT ", StringComparison.CurrentCultureIgnoreCase) Then
@@ -337,14 +337,6 @@ Public Class C_Data
         Else
             Return Table(CommandType.StoredProcedure, NameOfStoredProc, Par)
         End If
-    End Function
-    ''' <summary>
-    ''' The same, with the parameters listed one by one, as the address tabs call it.
-    ''' </summary>
-    Public Shared Function Table(NameOfStoredProc As String, Par1 As SqlParameter, ParamArray ParMore() As SqlParameter) As DataTable
-        Dim Par As New List(Of SqlParameter) From {Par1}
-        Par.AddRange(ParMore)
-        Return Table(NameOfStoredProc, Par.ToArray())
     End Function
     Public Shared Function Table(strSQL As String) As DataTable
         Return Table(CommandType.Text, strSQL, Array.Empty(Of SqlParameter))

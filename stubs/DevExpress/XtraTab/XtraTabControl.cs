@@ -26,7 +26,7 @@ namespace DevExpress.XtraTab
             lastPage = SelectedTabPage;
             SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, lastPage));
         }
-            /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
+        /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
         public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
         /// <summary>Where the headers stand, as the TabControl's Alignment.</summary>
         public TabHeaderLocation HeaderLocation
@@ -35,5 +35,5 @@ namespace DevExpress.XtraTab
             set { Alignment = (TabAlignment)(int)value; }
         }
         public new XtraTabPageCollection TabPages { get { return new XtraTabPageCollection(this); } }
-}
+    }
 }

@@ -10,5 +10,5 @@ namespace DevExpress.XtraEditors.Repository
     {
             /// <summary>The images the items show (an ImageCollection or ImageList); kept, the items are drawn as text.</summary>
         public object SmallImages { get; set; }
-}
+    }
 }

@@ -101,7 +101,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             if (OptionsLayout.Columns.StoreLayout) base.RestoreLayoutCore(root);
         }
-            public override bool Editable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
+        public override bool Editable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
         public GridOptionsFilter OptionsFilter { get; } = new GridOptionsFilter();
         /// <summary>The index of the named child relation of the row's table; -1 when it has none.</summary>
         public int GetRelationIndex(int rowHandle, string relationName)
@@ -114,5 +114,5 @@ namespace DevExpress.XtraGrid.Views.Grid
         }
         /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
         public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
-}
+    }
 }
