@@ -37,6 +37,7 @@ Public Enum ucMssgBoxTyp
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    CriticalError = Fehler
     OK = Info
     ok_ = Info
     Information = Info

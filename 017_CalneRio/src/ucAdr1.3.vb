@@ -15,7 +15,7 @@ Imports CalneRioEditor
 Imports GMap.NET
 
 Imports System.Data.SqlTypes
-Imports ADR = AddressItemBase
+Imports ADR = CalneRio.AddressItemBase
 
 
 Partial Public Class ucAdr1

@@ -376,7 +376,7 @@ Partial Class ucAdrTabQuasator
         '
         Me.sccWO.Panel1.Controls.Add(Me.gcQuasators)
         Me.sccWO.Panel1.Controls.Add(Me.gcQuasator)
-        Me.sccWO.Panel1.MinSize = 370
+        Me.sccWO.Panel1MinSize = 370
         Me.sccWO.Panel1.Text = "Panel1"
         '
         'sccWO.Panel2

@@ -16,5 +16,6 @@ namespace DevExpress.XtraBars
         /// <summary>An item with a caption, added to the manager's items.</summary>
         public BarButtonItem(BarManager manager, string caption) { Caption = caption; if (manager != null) manager.Items.Add(this); }
         public BarButtonItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager, string caption) { Caption = caption; if (manager != null && manager.Ribbon != null) manager.Ribbon.Items.Add(this); }
+        public BarButtonItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager, string caption, int imageIndex) : this(manager, caption) { ImageIndex = imageIndex; }
 }
 }

@@ -9,6 +9,10 @@ namespace DevExpress.XtraRichEdit
         public DevExpress.XtraRichEdit.API.Native.Document Document { get; } = new DevExpress.XtraRichEdit.API.Native.Document();
         public override string Text { get { return Document.Box.Text; } set { Document.Box.Text = value; } }
         public string RtfText { get { return Document.Box.Rtf; } set { Document.Box.Rtf = value; } }
+        public RichEditViewType ActiveViewType { get; set; }
+        public DocumentLayoutUnit LayoutUnit { get; set; }
+        /// <summary>Read-only: the text box takes no input.</summary>
+        public bool ReadOnly { get { return Document.Box.ReadOnly; } set { Document.Box.ReadOnly = value; } }
         protected override void Dispose(bool disposing) { if (disposing) Document.Box.Dispose(); base.Dispose(disposing); }
     }
 }

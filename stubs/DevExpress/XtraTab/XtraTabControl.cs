@@ -28,6 +28,7 @@ namespace DevExpress.XtraTab
         }
             /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
         public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
+        public DevExpress.Utils.DefaultBoolean HeaderAutoFill { get; set; }
         /// <summary>Where the headers stand, as the TabControl's Alignment.</summary>
         public TabHeaderLocation HeaderLocation
         {

@@ -10,6 +10,9 @@ namespace DevExpress.XtraEditors.Repository
     {
         public bool AllowFocused { get; set; } = true;
         public bool ShowMenu { get; set; } = true;
+        public DevExpress.XtraEditors.Controls.PictureStoreMode PictureStoreMode { get; set; }
+        public bool ShowScrollBars { get; set; }
+        public DevExpress.Utils.DefaultBoolean ShowZoomSubMenu { get; set; }
         public DevExpress.XtraEditors.Controls.PictureSizeMode SizeMode { get; set; }
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public System.Drawing.ContentAlignment PictureAlignment { get; set; } = System.Drawing.ContentAlignment.MiddleCenter;

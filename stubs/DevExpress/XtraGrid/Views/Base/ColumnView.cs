@@ -180,6 +180,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }
         public void ShowEditor() { if (GridControl != null) GridControl.ShowEditor(FocusedRowHandle, FocusedColumn); }
         public void CloseEditor() { if (GridControl != null) GridControl.CloseEditor(); }
+        /// <summary>Writes the open in-place editor's value to the row (closing the editor does that here).</summary>
+        public void PostEditor() { CloseEditor(); }
+        /// <summary>Drops the focused row while it is a new row that was never saved (its DataRow is still Added and unchanged by the user).</summary>
+        public void CancelUpdateCurrentRow() { CloseEditor(); var row = GetDataRow(FocusedRowHandle); if (row != null && row.RowState == System.Data.DataRowState.Added) row.RejectChanges(); }
 
         /// <summary>The column filters joined by "And", e.g. "[Name] = 'abc' And [Qty] = '5'".</summary>
         public string ActiveFilterString
