@@ -311,7 +311,7 @@ Partial Public Class ucAdr1
             Dim myCollection As New DevExpress.Utils.SvgImageCollection()
             myCollection.Add("AI", "MidetorSVGImageGallery.Icons.AI.svg", "MidetorSVGImageGallery")
             Dim myPalette = DevExpress.Utils.Svg.SvgPaletteHelper.GetSvgPalette(
-                    DevExpress.LookAndFeel.UserLookAndFeel.Default, DevExpress.Utils.Drawing.ObjectState.Normal)
+                    DevExpress.LookAndFeel.UserLookAndFeel.Default) ' normal state (the stand-in has no DevExpress.Utils.Drawing, whose name would hide System.Drawing)
             m_AlertAIImage = New DevExpress.Utils.Svg.SvgBitmap(myCollection("AI")).Render(
                     myPalette, 2.0, DevExpress.Utils.DefaultBoolean.Default, DevExpress.Utils.DefaultBoolean.Default)
         Catch ex As Exception

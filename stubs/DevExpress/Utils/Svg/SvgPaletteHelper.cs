@@ -3,6 +3,7 @@ namespace DevExpress.Utils.Svg
 {
     public static class SvgPaletteHelper
     {
-        public static SvgPalette GetSvgPalette(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel, DevExpress.Utils.Drawing.ObjectState state) => new SvgPalette();
+        /// <summary>The palette of the look and feel in its normal state.</summary>
+        public static SvgPalette GetSvgPalette(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel) => new SvgPalette();
     }
 }

@@ -1,6 +1,0 @@
-// Stand-in for the DevExpress library: DevExpress.Utils.Drawing.ObjectState.
-namespace DevExpress.Utils.Drawing
-{
-    [System.Flags]
-    public enum ObjectState { Normal = 0, Hot = 1, Pressed = 2, Disabled = 4, Selected = 8 }
-}
