@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraVerticalGrid.LayoutViewStyle.
+namespace DevExpress.XtraVerticalGrid
+{
+    public enum LayoutViewStyle { BandsView, SingleRecordView, MultiRecordView }
+}

@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraVerticalGrid.VGridOptionsView.
+namespace DevExpress.XtraVerticalGrid
+{
+    public class VGridOptionsView
+    {
+        public bool AutoScaleBands { get; set; }
+        public bool ShowButtons { get; set; } = true;
+    }
+}
