@@ -16,7 +16,7 @@ Partial Public Class F_GMap
     Inherits RibbonForm
 
 
-    Public Function Run(_bolReadOnly As Boolean, ByRef adressPoi As C_GmapPoint, ByRef _GeoLatit As String, ByRef _GeoLongit As String, _lInfoPOI As List(Of C_GmapPoint)) As Boolean
+    Public Function Run(_bolReadOnly As Boolean, ByRef adressPoi As C_GmapPoint, ByRef _GeoLatit As String, ByRef _GeoLongit As String, Optional _lInfoPOI As List(Of C_GmapPoint) = Nothing) As Boolean
         bolReadOnly = _bolReadOnly
         Run("F_ADR")
         ' The address is appended to the existing caption, not replacing it.
@@ -24,6 +24,7 @@ Partial Public Class F_GMap
 
         ' Each fixed point shows its tooltip permanently or only on hover, following the map's
         ' tooltip setting.
+        If _lInfoPOI Is Nothing Then _lInfoPOI = New List(Of C_GmapPoint)
         For i As Integer = 0 To _lInfoPOI.Count - 1
             Dim POIMark = C_Map.GetPoiMarker(New PointLatLng(_lInfoPOI(i).Latitude, _lInfoPOI(i).Longtitude), False)
             POIMark.ToolTipText = _lInfoPOI(i).Tooltip
