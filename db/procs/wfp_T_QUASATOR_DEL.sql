@@ -1,0 +1,3 @@
+-- wfp_T_QUASATOR_DEL @ID, @ID_USERS: deletes one forest site with its map links.
+DELETE FROM T_QUASATOR_GEO WHERE ID_T_QUASATOR = @ID
+DELETE FROM T_QUASATOR WHERE ID = @ID
