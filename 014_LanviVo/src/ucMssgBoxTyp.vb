@@ -40,6 +40,7 @@ Public Enum ucMssgBoxTyp
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    CriticalError = Fehler
     OK = Info
     ok_ = Info
     Information = Info
