@@ -252,7 +252,7 @@ Partial Public Class ucAdrTabBank
     End Function
 
     Private Sub bbiInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiInfo.ItemClick
-        RunAdrInfo(IdAdr, AdrTab, gvBank)
+        C_Adr.RunAdrInfo(IdAdr, AdrTab, gvBank)
     End Sub
 
     Private Function IdAdrText() As String
