@@ -40,6 +40,7 @@ Public Enum ucMssgBoxTyp
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    CriticalError = Fehler
     OK = Info
     ok_ = Info
     Information = Info
@@ -76,4 +77,13 @@ Public Enum ucMssgBoxTyp
     ''' Names 028_ObneZo passes: a yes/no question.
     ''' </summary>
     Warning_YesNo = Sicher
+    ''' <summary>
+    ''' Names the address tabs pass: Disk is the plain OK button, added to an icon type.
+    ''' </summary>
+    Disk = 0
+    MssgBoxError = Fehler
+    OK_Information = Info
+    YesNo_Warning = Sicher
+    ucInformation = Info
+    ucCritical = Fehler
 End Enum
