@@ -6,5 +6,5 @@ namespace DevExpress.XtraEditors.Repository
     {
             public event System.EventHandler ValueChanged;
         internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
-}
+    }
 }
