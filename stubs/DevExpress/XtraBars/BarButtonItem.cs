@@ -14,5 +14,10 @@ namespace DevExpress.XtraBars
         public bool Down { get { return down; } set { if (down == value) return; down = value; DownChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
         bool down;
         public event ItemClickEventHandler DownChanged;
+        public BarButtonItem() { }
+        /// <summary>An item with a caption, added to the manager's items.</summary>
+        public BarButtonItem(BarManager manager, string caption) { Caption = caption; if (manager != null) manager.Items.Add(this); }
+        public BarButtonItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager, string caption) { Caption = caption; if (manager != null && manager.Ribbon != null) manager.Ribbon.Items.Add(this); }
+        public BarButtonItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager, string caption, int imageIndex) : this(manager, caption) { ImageIndex = imageIndex; }
     }
 }
