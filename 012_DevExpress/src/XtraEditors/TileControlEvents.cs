@@ -1,12 +1,16 @@
 using DevExpress.Utils;
+#if !DX_STANDIN
 using DevExpress.Utils.Drawing;
+#endif
 using System;
 using System.ComponentModel;
 using System.Windows.Forms;
 namespace DevExpress.XtraEditors {
+#if !DX_STANDIN
 	public class TileControlPaintExEventArgs : BasePaintEventArgs {
 		public TileControlPaintExEventArgs(GraphicsCache cache, PaintEventArgs e) : base(cache, e) { }
 	}
+#endif
 	public class TileItemEventArgs : EventArgs {
 		public TileItem Item { get; set; }
 	}

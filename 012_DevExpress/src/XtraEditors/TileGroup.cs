@@ -6,8 +6,11 @@ using System.Drawing.Design;
 using DevExpress.Utils.Design;
 using DevExpress.Utils;
 using DevExpress.Utils.Serializing;
+#if !DX_STANDIN
 using DevExpress.Utils.Editors;
+#endif
 namespace DevExpress.XtraEditors {
+#if !DX_STANDIN
 	[ToolboxItem(false),
 	DesignTimeVisible(false),
 	SmartTagSupport(typeof(TileGroupDesignTimeBoundsProvider), SmartTagSupportAttribute.SmartTagCreationMode.ExtendedSmartTagBounds),
@@ -18,6 +21,9 @@ namespace DevExpress.XtraEditors {
 	SmartTagAction(typeof(TileGroupDesignTimeActionsProvider), "AddWideItem", "Add Wide Item", SmartTagActionType.RefreshAfterExecute),
 	SmartTagAction(typeof(TileGroupDesignTimeActionsProvider), "AddLargeItem", "Add Large Item", SmartTagActionType.RefreshAfterExecute),
 	Designer("DevExpress.XtraBars.Design.TileGroupDesigner, DevExpress.XtraBars.v24.1.Design, Version=24.1.9.0, Culture=neutral, PublicKeyToken=b88d1754d700e49a", "System.ComponentModel.Design.IDesigner, System.ComponentModel.TypeConverter")]
+#else
+	[ToolboxItem(false), DesignTimeVisible(false)]
+#endif
 	public class TileGroup : Component {
 		protected internal TileGroupCollection Groups { get; set; }
 		List<TileItem> origItems;
@@ -33,6 +39,7 @@ namespace DevExpress.XtraEditors {
 				origItems = value;
 			}
 		}
+#if !DX_STANDIN
 		TileLordeNorInfo groupInfo = null;
 		[Browsable(false), EditorBrowsable(EditorBrowsableState.Never), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public TileLordeNorInfo GroupInfo {
@@ -43,6 +50,7 @@ namespace DevExpress.XtraEditors {
 				groupInfo = value;
 			}
 		}
+#endif
 		TileItemCollection items;
 		[Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Content), XtraSerializableProperty(XtraSerializationVisibility.Collection, false, true, false)]
 		public TileItemCollection Items {
@@ -54,7 +62,9 @@ namespace DevExpress.XtraEditors {
 				return items;
 			}
 		}
+#if !DX_STANDIN
 		[DefaultValue(null), DXCategory(CategoryName.Data), SmartTagProperty("Tag", "", 0), Editor(typeof(UIObjectEditor), typeof(UITypeEditor)), TypeConverter(typeof(ObjectEditorTypeConverter)), Description("Gets or sets the data associated with a TileGroup object.")]
+#endif
 		public object Tag { get; set; }
 		[Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		public override ISite Site {
@@ -108,6 +118,7 @@ namespace DevExpress.XtraEditors {
 				return null;
 			}
 		}
+#if !DX_STANDIN
 		protected internal virtual TileLordeNorInfo CreateViewInfo() { return new TileLordeNorInfo(this); }
 		internal TileItem XtraFindItemsItem(XtraItemEventArgs e) {
 			// Matches the serialized "Id" against OriginItems; the id must parse as an integer or
@@ -128,6 +139,7 @@ namespace DevExpress.XtraEditors {
 			if(Groups == null || !(Groups.Owner is TileControl)) return;
 			((TileControl)Groups.Owner).DeserializedItems.Add(item);
 		}
+#endif
 		protected override void Dispose(bool disposing) {
 			if(disposing) {
 				// Copies the tiles first because Items is cleared before each tile is disposed.
@@ -148,7 +160,11 @@ namespace DevExpress.XtraEditors {
 			base.Dispose(disposing);
 		}
 		string text = String.Empty;
+#if !DX_STANDIN
 		[DXCategory(CategoryName.Appearance), DefaultValue(""), SmartTagProperty("Text", "Appearance", 0, SmartTagActionType.RefreshAfterExecute), XtraSerializableProperty, Localizable(true), Description("Gets or sets the current TileGroup‘s caption.")]
+#else
+		[DXCategory(CategoryName.Appearance), DefaultValue(""), XtraSerializableProperty, Localizable(true), Description("Gets or sets the current TileGroup‘s caption.")]
+#endif
 		public string Text {
 			get { return text; }
 			set {
@@ -160,7 +176,11 @@ namespace DevExpress.XtraEditors {
 			}
 		}
 		bool visible = true;
+#if !DX_STANDIN
 		[DXCategory(CategoryName.Appearance), DefaultValue(true), SmartTagProperty("Visible", "Appearance", 10), XtraSerializableProperty, Description("Gets or sets whether the current TileGroup is visible.")]
+#else
+		[DXCategory(CategoryName.Appearance), DefaultValue(true), XtraSerializableProperty, Description("Gets or sets whether the current TileGroup is visible.")]
+#endif
 		public bool Visible {
 			get { return visible; }
 			set {
@@ -173,8 +193,10 @@ namespace DevExpress.XtraEditors {
 			}
 		}
 		void OnVisibilityChanged() {
+#if !DX_STANDIN
 			if(GroupInfo == null) return;
 			GroupInfo.OnVisibilityChanged();
+#endif
 		}
 		#region Search
 		/// <summary>

@@ -2,7 +2,9 @@ using System;
 using System.Collections;
 using System.ComponentModel;
 using System.Collections.Generic;
+#if !DX_STANDIN
 using DevExpress.Utils.Serializing.Helpers;
+#endif
 using DevExpress.Utils.Serializing;
 namespace DevExpress.XtraEditors {
 	/// <summary>
@@ -11,7 +13,11 @@ namespace DevExpress.XtraEditors {
 	/// walk them by key.
 	/// </summary>
 	[TypeConverter(typeof(ExpandableObjectConverter))]
+#if !DX_STANDIN
 	public class TileItemAppearances : DevExpress.Utils.BaseOwnerAppearance, IXtraSerializable2 {
+#else
+	public class TileItemAppearances {
+#endif
 		private DevExpress.Utils.AppearanceObject appearance = null;
 		/// <summary>
 		/// Each appearance's Changed event is routed to the owner's change notification, so editing
@@ -20,8 +26,10 @@ namespace DevExpress.XtraEditors {
 		protected DevExpress.Utils.AppearanceObject CreateAppearance(string name) {
 			ValidateAppearanceName(name);
 			DevExpress.Utils.AppearanceObject app = CreateAppearanceCore();
+#if !DX_STANDIN
 			app.Name = name;
 			app.Changed += new EventHandler(base.OnApperanceChanged);
+#endif
 			Names[name] = app;
 			return app;
 		}
@@ -33,6 +41,7 @@ namespace DevExpress.XtraEditors {
 			DevExpress.Utils.AppearanceObject app = Names[name] as DevExpress.Utils.AppearanceObject;
 			if(app != null) throw new ArgumentException(string.Format("Duplicate appearance name: {0}", name), "name");
 		}
+#if !DX_STANDIN
 		public TileItemAppearances(DevExpress.Utils.AppearanceDefault defaultApp) : this((DevExpress.Utils.IAppearanceOwner)null) {
 			Normal.Assign(defaultApp);
 			Hovered.Assign(defaultApp);
@@ -40,13 +49,19 @@ namespace DevExpress.XtraEditors {
 			Pressed.Assign(defaultApp);
 			Disabled.Assign(defaultApp);
 		}
+#endif
+#if !DX_STANDIN
 		public TileItemAppearances(DevExpress.Utils.AppearanceObject obj) : this((DevExpress.Utils.IAppearanceOwner)null) {
+#else
+		public TileItemAppearances(DevExpress.Utils.AppearanceObject obj) : this() {
+#endif
 			Normal.Assign(obj);
 			Hovered.Assign(obj);
 			Selected.Assign(obj);
 			Pressed.Assign(obj);
 			Disabled.Assign(obj);
 		}
+#if !DX_STANDIN
 		public TileItemAppearances() : this((DevExpress.Utils.IAppearanceOwner)null) {
 		}
 		/// <summary>
@@ -54,6 +69,9 @@ namespace DevExpress.XtraEditors {
 		/// so Normal through Disabled are never null after construction.
 		/// </summary>
 		public TileItemAppearances(DevExpress.Utils.IAppearanceOwner owner) : base(owner) {
+#else
+		public TileItemAppearances() {
+#endif
 			appearance = CreateAppearance("Normal");
 			appearanceHovered = CreateAppearance("Hovered");
 			appearanceSelected = CreateAppearance("Selected");
@@ -84,17 +102,23 @@ namespace DevExpress.XtraEditors {
 		/// Unlike Assign(TileItemAppearances), this overload walks Names, so any extra appearances
 		/// a subclass registers through CreateAppearance are covered too.
 		/// </summary>
+#if !DX_STANDIN
 		public virtual void Assign(DevExpress.Utils.AppearanceDefault app) {
 			foreach(DevExpress.Utils.AppearanceObject obj in Names.Values) {
 				obj.Assign(app);
 			}
 		}
+#endif
 		public virtual void Assign(DevExpress.Utils.AppearanceObject app) {
 			foreach(DevExpress.Utils.AppearanceObject obj in Names.Values) {
 				obj.Assign(app);
 			}
 		}
+#if !DX_STANDIN
 		protected virtual DevExpress.Utils.AppearanceObject CreateAppearanceCore() { return new DevExpress.Utils.AppearanceObject(this, true); }
+#else
+		protected virtual DevExpress.Utils.AppearanceObject CreateAppearanceCore() { return new DevExpress.Utils.AppearanceObject(); }
+#endif
 		internal void ResetNormal() { Normal.Reset(); }
 		internal bool ShouldSerializeNormal() { return appearance != null && Normal.ShouldSerialize(); }
 		[ Description("Specifies appearance settings used to paint a TileItem in its regular visual state."), Category("Appearance"), 
@@ -125,6 +149,7 @@ namespace DevExpress.XtraEditors {
 		  DesignerSerializationVisibility(DesignerSerializationVisibility.Content)
 		]
 		public virtual DevExpress.Utils.AppearanceObject Disabled { get { return appearanceDisabled; } }
+#if !DX_STANDIN
 		protected override void OnResetCore() {
 			foreach(DevExpress.Utils.AppearanceObject obj in Names.Values) {
 				obj.Reset();
@@ -187,6 +212,7 @@ namespace DevExpress.XtraEditors {
 		/// the null check in DeserializeCore never skips, and saved data under an unknown name goes
 		/// into a throwaway object.
 		/// </summary>
+#endif
 		public virtual DevExpress.Utils.AppearanceObject GetAppearance(string name) {
 			DevExpress.Utils.AppearanceObject app = Names[name] as DevExpress.Utils.AppearanceObject;
 			return app != null ? app : new DevExpress.Utils.AppearanceObject();

@@ -11,5 +11,9 @@ namespace DevExpress.XtraEditors {
         ZoomInside,
         ZoomOutside,
         Squeeze,
+#if DX_STANDIN
+        // The value the designer of 011_WfpNGgis's F_Main sets (shown as ZoomInside).
+        ShrinkToFit,
+#endif
     }
 }

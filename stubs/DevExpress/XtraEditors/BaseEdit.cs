@@ -16,5 +16,12 @@ namespace DevExpress.XtraEditors
         protected virtual DevExpress.XtraEditors.Repository.RepositoryItem PropertiesCore { get { return null; } }
         /// <summary>The layout control or style controller whose look the editor takes (not drawn).</summary>
         public object StyleController { get; set; }
+        /// <summary>Enter moves the focus to the next control.</summary>
+        public bool EnterMoveNextControl { get; set; }
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            if (EnterMoveNextControl && e.KeyCode == Keys.Enter && !Multiline) { e.Handled = true; Parent?.SelectNextControl(this, true, true, true, true); }
+            base.OnKeyDown(e);
+        }
     }
 }

@@ -8,6 +8,6 @@ namespace DevExpress.XtraEditors
 {
     public enum LabelAutoSizeMode
     {
-        Default, None, Horizontal, Vertical
+        Default, None, Horizontal, Vertical, UseMinimumSize
     }
 }

@@ -9,6 +9,8 @@ namespace DevExpress.XtraEditors
         private FormIconOptions _iconOptions;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public FormIconOptions IconOptions => _iconOptions ?? (_iconOptions = new FormIconOptions(this));
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

@@ -12,6 +12,7 @@ namespace DevExpress.Utils.Serializing
         public XtraSerializablePropertyAttribute() { }
         public XtraSerializablePropertyAttribute(XtraSerializationVisibility visibility) { Visibility = visibility; }
         public XtraSerializablePropertyAttribute(XtraSerializationVisibility visibility, bool useCreateItem) { Visibility = visibility; }
+        public XtraSerializablePropertyAttribute(XtraSerializationVisibility visibility, bool useCreateItem, bool useFindItem, bool mergeCollection) { Visibility = visibility; }
         public XtraSerializationVisibility Visibility { get; }
     }
 }

@@ -25,6 +25,7 @@ namespace DevExpress.XtraEditors.Repository
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
         public bool AllowNullInput { get; set; } = true;
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public virtual bool UseSystemPasswordChar { get; set; }
         public string NullText { get; set; } = "";
         public string NullValuePrompt { get; set; } = "";

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.ITileControl.
+namespace DevExpress.XtraEditors
+{
+    public interface ITileControl
+    {
+        void OnPropertiesChanged();
+    }
+}

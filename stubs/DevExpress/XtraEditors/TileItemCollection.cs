@@ -1,0 +1,15 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.TileItemCollection.
+using System;
+using System.Collections.ObjectModel;
+
+namespace DevExpress.XtraEditors
+{
+    public class TileItemCollection : Collection<TileItem>, IDisposable
+    {
+        public TileItemCollection(TileGroup owner) { Owner = owner; }
+        public TileGroup Owner { get; private set; }
+        protected override void InsertItem(int index, TileItem item) { item.Group = Owner; base.InsertItem(index, item); Owner?.Control?.OnPropertiesChanged(); }
+        protected override void RemoveItem(int index) { this[index].Group = null; base.RemoveItem(index); Owner?.Control?.OnPropertiesChanged(); }
+        public void Dispose() { }
+    }
+}
