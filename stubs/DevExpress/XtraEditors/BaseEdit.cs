@@ -20,7 +20,7 @@ namespace DevExpress.XtraEditors
         public bool EnterMoveNextControl { get; set; }
         protected override void OnKeyDown(KeyEventArgs e)
         {
-            if (EnterMoveNextControl && e.KeyCode == Keys.Enter && !Multiline) { e.Handled = true; Parent?.SelectNextControl(this, true, true, true, true); }
+            if (EnterMoveNextControl && e.KeyCode == Keys.Enter && !Multiline && Parent != null) { Parent.SelectNextControl(this, !e.Shift, true, true, true); e.Handled = true; }
             base.OnKeyDown(e);
         }
     }

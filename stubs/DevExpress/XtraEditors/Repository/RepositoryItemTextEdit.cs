@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         private int _maxLength;
         public RepositoryItemTextEdit() { AdvancedModeOptions = new DevExpress.XtraEditors.TextEditAdvancedModeOptions(this); }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>
         public int MaxLength
@@ -25,7 +26,6 @@ namespace DevExpress.XtraEditors.Repository
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
         public bool AllowNullInput { get; set; } = true;
-        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public virtual bool UseSystemPasswordChar { get; set; }
         public string NullText { get; set; } = "";
         public string NullValuePrompt { get; set; } = "";
