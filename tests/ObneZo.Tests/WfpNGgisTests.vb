@@ -1,0 +1,89 @@
+Imports System.IO
+Imports Microsoft.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' 011_WfpNGgis (WfpNGgis.exe) run as the GIS desktop's layer action starts it: one argument
+''' ID_GEO_POSITION=..|ID_USERS=..|ID_ACL=..|ID_WPV_KOPF=..|ID_ADR=..|CONN_STR=..., on a fresh stand-in database with
+''' rows the test inserts. Message boxes go to a log file (OBNEZO_MESSAGEBOX_LOG) instead of waiting for a user.
+''' </summary>
+Public Class WfpNGgisTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "wfpnggis-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=WfpGisTest;Integrated Security=True"
+    Private ReadOnly _log As String
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+        _log = Path.Combine(_dir, "messages.txt")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Directory.Delete(_dir, True)
+    End Sub
+
+    Private Shared Function RepoDbFolder() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Return Path.Combine(d.FullName, "db")
+    End Function
+
+    Private Sub Exec(sql As String)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", RepoDbFolder())
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Using cmd As New SqlCommand(sql, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+    End Sub
+
+    ''' <summary>Runs the program with these arguments; gives its exit code and how many windows titled
+    ''' closeTitle... were closed (as a user would) while it ran.</summary>
+    Private Function Run(closeTitle As String, ParamArray args As String()) As Tuple(Of Integer, Integer)
+        Dim psi As New ProcessStartInfo("mono") With {.UseShellExecute = False}
+        psi.Arguments = """" & GetType(WfpNGgis.F_Main).Assembly.Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))
+        psi.EnvironmentVariables("OBNEZO_DB_DIR") = _dir
+        psi.EnvironmentVariables("OBNEZO_MESSAGEBOX_LOG") = _log
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim closed As Integer = 0
+        Using p As Process = Process.Start(psi)
+            While closeTitle IsNot Nothing AndAlso Not p.WaitForExit(500)
+                closed += X11Windows.CloseWindows(closeTitle)
+            End While
+            Assert.True(p.WaitForExit(120000), "the program did not end")
+            Return Tuple.Create(p.ExitCode, closed)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub NoArgument_ShowsItsMessageAndEnds()
+        Dim r = Run(Nothing)
+
+        Assert.Equal(0, r.Item1)
+        Dim text As String = File.ReadAllText(_log)
+        Assert.Contains("Fehler: Ungültige Eingabeparameter", text)
+        Assert.Contains("Anzahl Eingabeparameter: 0", text)
+    End Sub
+
+    <Fact>
+    Public Sub ValidArgument_ParsesConnectsAndShowsTheTiles()
+        ' A position in a forest site whose owner is an address: F_Main shows its tiles (closed here as a user would).
+        Exec("INSERT INTO ADR (KURZ, NAME) VALUES (N'HUBER', N'Huber')")
+        Exec("INSERT INTO GEO_POSITION (GEO) VALUES (NULL)")
+        Exec("INSERT INTO T_QUASATOR (KURZ, ID_ADR_WB) VALUES (N'Q1', 1)")
+        Exec("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)")
+
+        Dim r = Run("ObneZo GIS", "ID_GEO_POSITION=1|ID_USERS=1|ID_ACL=1|ID_WPV_KOPF=NULL|ID_ADR=NULL|CONN_STR=" & _connStr)
+
+        Assert.Equal(0, r.Item1)
+        Assert.True(r.Item2 >= 1, "F_Main did not show")
+        Assert.False(File.Exists(_log), "a message was shown")
+    End Sub
+End Class
