@@ -312,11 +312,14 @@ Friend Class AppMgr
             Dim F_Adr As CalneRio.F_Adresse
             F_Adr = New CalneRio.F_Adresse
             F_Adr.RunMDI(ID_ADR, False, "ADR_WALDB", "Nein")
+            ' RunMDI shows the form without waiting: it runs here until the user closes it.
+            System.Windows.Forms.Application.Run(F_Adr)
             F_Adr.Dispose()
         Else
             Dim F_Adr As CalneRio.F_Adresse
             F_Adr = New CalneRio.F_Adresse
-            F_Adr.RunMDI(ID_ADR, False, "ADR_WALDB", ID_GIS_GEO, "Nein", "")
+            F_Adr.RunMDI(ID_ADR, False, "ADR_WALDB", "Nein")
+            System.Windows.Forms.Application.Run(F_Adr)
             F_Adr.Dispose()
         End If
     End Sub
