@@ -37,6 +37,7 @@ Public Enum ucMssgBoxTyp
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    CriticalError = Fehler
     OK = Info
     ok_ = Info
     Information = Info
@@ -69,4 +70,11 @@ Public Enum ucMssgBoxTyp
     bbsJaNein = Sicher
     MsgboxYesNo = Sicher
     [ReadOnly] = Info
+    ''' <summary>
+    ''' Names the address tabs pass: Disk is the plain OK button, added to an icon type.
+    ''' </summary>
+    Disk = 0
+    MssgBoxError = Fehler
+    OK_Information = Info
+    YesNo_Warning = Sicher
 End Enum

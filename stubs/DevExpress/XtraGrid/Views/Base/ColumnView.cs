@@ -180,11 +180,16 @@ namespace DevExpress.XtraGrid.Views.Base
         public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }
         public void ShowEditor() { if (GridControl != null) GridControl.ShowEditor(FocusedRowHandle, FocusedColumn); }
         public void CloseEditor() { if (GridControl != null) GridControl.CloseEditor(); }
+        /// <summary>Writes the open in-place editor's value to the row (closing the editor does that here).</summary>
+        public void PostEditor() { CloseEditor(); }
+        /// <summary>Drops the focused row while it is a new row that was never saved (its DataRow is still Added and unchanged by the user).</summary>
+        public void CancelUpdateCurrentRow() { CloseEditor(); var row = GetDataRow(FocusedRowHandle); if (row != null && row.RowState == System.Data.DataRowState.Added) row.RejectChanges(); }
 
         /// <summary>The column filters joined by "And", e.g. "[Name] = 'abc' And [Qty] = '5'".</summary>
         public string ActiveFilterString
         {
             get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
+            set { if (string.IsNullOrEmpty(value)) ActiveFilterCriteria = null; else ActiveFilterCriteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(value); }
         }
         public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
         DevExpress.Data.Filtering.CriteriaOperator viewCriteria;
@@ -243,5 +248,11 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             finally { EndUpdate(); }
         }
-    }
+            /// <summary>Writes a cell of a data row, the column named by its field.</summary>
+        public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
+        /// <summary>Whether the view's cells can be edited (OptionsBehavior.Editable of a grid view).</summary>
+        public virtual bool Editable { get { return true; } }
+        /// <summary>Redraws the rows from the data source.</summary>
+        public void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
+}
 }
