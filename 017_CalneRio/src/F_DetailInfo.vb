@@ -51,7 +51,7 @@ Public Class F_DetailInfo
         ' This local shadows the field, so stripping "GTO_" below never changes Me.Table.
         Dim Table = Me.Table
         ' Im Falle ein eine GTO Tabelle wird übergeben, muss das "GTO_" abgeschnitten werden,da die Lookup Ansicht immer selber die Tabelle mit GTO_ vorbereitet und an die Ansicht weitergibt
-        If Left(Table, 4) = "GTO_" Then
+        If Strings.Left(Table, 4) = "GTO_" Then
             ' Substring(4) drops exactly the four characters "GTO_", so "GTO_ADR" becomes "ADR".
             ' Left also accepts Nothing and names shorter than four characters, and those reach
             ' the procedure unchanged.
@@ -706,7 +706,7 @@ Public Class F_DetailInfo
             ' ID_USERS_ANDERUNG columns, or the statement fails on the server.
             Case Else
                 ' Im Falle ein eine GTO Tabelle wird übergeben, muss das "GTO_" abgeschnitten werden,da die Lookup Ansicht immer selber die Tabelle mit GTO_ vorbereitet und an die Ansicht weitergibt
-                If Left(Table, 4) = "GTO_" Then
+                If Strings.Left(Table, 4) = "GTO_" Then
                     ' There is no local copy of Table in this method, so this assignment rewrites
                     ' the Me.Table field itself, and a later call sees the name without "GTO_".
                     Table = Table.Substring(4)
