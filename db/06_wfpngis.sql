@@ -1,5 +1,5 @@
--- Tables that 011_WfpNGgis reads (F_Main's tiles, AppMgr's contract lookup from a map position) and that
--- 017's F_About reads: only the columns they use (plain T-SQL).
+-- Tables that 011_WfpNGgis reads (F_Main's tiles, AppMgr's contract lookup from a map position): only the
+-- columns they use (plain T-SQL).
 CREATE TABLE T_GEMARKUNG (
     ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     KURZ NVARCHAR(20) NULL,
@@ -52,7 +52,4 @@ CREATE TABLE WPV_NACHWEIS_T_GEMARKUNG (
     ID_WPV_NACHWEIS INT NOT NULL,
     ID_T_GEMARKUNG INT NOT NULL
 )
-GO
--- F_About's "licensed for" caption (read by NUMMER; the form needs the row).
-INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB, TEXT_FR) VALUES (N'IN-GL-41', N'Lizenziert für:', N'Licensed to:', N'Licence accordée à :')
 GO

@@ -106,7 +106,7 @@ Partial Public Class F_Waldpflegevertrag
     ''' pValue True is view mode and False is edit mode. In edit mode the group boxes unlock and
     ''' navigation, print and export are disabled.
     ''' </summary>
-    Private Sub EnableButtons(pValue As Boolean)
+    Private Sub EnableButtons(Optional pValue As Boolean = True)
 
 
         EnabledGroupBoxDX(Not pValue, gcWpvKopf)
@@ -203,7 +203,7 @@ Partial Public Class F_Waldpflegevertrag
         End If
 
 
-        SetRibbonObjectVisibility(rcWPV)
+        C_Menu.SetRibbonObjectVisibility(rcWPV)
 
     End Sub
 

@@ -17,14 +17,14 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class F_Waldpflegevertrag
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub RefreshNachweisGemarkung(ID_NACHWEIS As Integer, SelID As Integer)
+    Private Sub RefreshNachweisGemarkung(ID_NACHWEIS As Integer, Optional SelID As Integer = 0)
         Dim view As GridView
         Dim Assign As Collection
 
         Dim intI As Integer
         Dim rowHandle As Integer
 
-        gcGemNachweis.DataSource = Table("wfp_WPV_NACHWEIS_T_GEMARKUNG_SEL", ParBindInt32("ID_WPV_NACHWEIS", ID_NACHWEIS))
+        gcGemNachweis.DataSource = Table("wfp_WPV_NACHWEIS_T_GEMARKUNG_SEL", {ParBindInt32("ID_WPV_NACHWEIS", ID_NACHWEIS)})
 
         ' Captions come from localized texts by number. Every column not listed below is hidden.
         Assign = C_Loc.LoadColString(2, "324,325,328,329,619,922,923,924,925,989", "")
@@ -73,14 +73,14 @@ Partial Public Class F_Waldpflegevertrag
         End If
     End Sub
 
-    Private Sub RefreshNachweisQuasator(ID_NACHWEIS As Integer, SelID As Integer)
+    Private Sub RefreshNachweisQuasator(ID_NACHWEIS As Integer, Optional SelID As Integer = 0)
         Dim view As GridView
         Dim Assign As Collection
 
         Dim intI As Integer
         Dim rowHandle As Integer
 
-        gcWaldNachweis.DataSource = Table("wfp_WPV_NACHWEIS_T_QUASATOR_SEL", ParBindInt32("ID_WPV_NACHWEIS", ID_NACHWEIS))
+        gcWaldNachweis.DataSource = Table("wfp_WPV_NACHWEIS_T_QUASATOR_SEL", {ParBindInt32("ID_WPV_NACHWEIS", ID_NACHWEIS)})
 
         Assign = C_Loc.LoadColString(0, "317,318,319,320,321,322,324,325", "")
 
@@ -130,7 +130,7 @@ Partial Public Class F_Waldpflegevertrag
         Dim intI As Integer
         Dim rowHandle As Integer
 
-        gcDokumente.DataSource = Table("wfp_WPV_DOKUMENTE_SEL", ParBindInt32("ID_WPV", Id_Wpv))
+        gcDokumente.DataSource = Table("wfp_WPV_DOKUMENTE_SEL", {ParBindInt32("ID_WPV", Id_Wpv)})
 
         Assign = C_Loc.LoadColString(2, "866", "")
 
