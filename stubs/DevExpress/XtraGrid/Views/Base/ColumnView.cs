@@ -121,6 +121,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Export(filePath, "\t"); }
         public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Export(filePath, options == null ? "," : options.Separator); }
         /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
+        public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {
             var row = GetRow(rowHandle);
@@ -248,8 +249,6 @@ namespace DevExpress.XtraGrid.Views.Base
             }
             finally { EndUpdate(); }
         }
-            /// <summary>Writes a cell of a data row, the column named by its field.</summary>
-        public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         /// <summary>Whether the view's cells can be edited (OptionsBehavior.Editable of a grid view).</summary>
         public virtual bool Editable { get { return true; } }
         /// <summary>Redraws the rows from the data source.</summary>
