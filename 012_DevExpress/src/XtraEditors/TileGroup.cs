@@ -21,6 +21,8 @@ namespace DevExpress.XtraEditors {
 	SmartTagAction(typeof(TileGroupDesignTimeActionsProvider), "AddWideItem", "Add Wide Item", SmartTagActionType.RefreshAfterExecute),
 	SmartTagAction(typeof(TileGroupDesignTimeActionsProvider), "AddLargeItem", "Add Large Item", SmartTagActionType.RefreshAfterExecute),
 	Designer("DevExpress.XtraBars.Design.TileGroupDesigner, DevExpress.XtraBars.v24.1.Design, Version=24.1.9.0, Culture=neutral, PublicKeyToken=b88d1754d700e49a", "System.ComponentModel.Design.IDesigner, System.ComponentModel.TypeConverter")]
+#else
+	[ToolboxItem(false), DesignTimeVisible(false)]
 #endif
 	public class TileGroup : Component {
 		protected internal TileGroupCollection Groups { get; set; }
@@ -50,9 +52,7 @@ namespace DevExpress.XtraEditors {
 		}
 #endif
 		TileItemCollection items;
-#if !DX_STANDIN
 		[Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Content), XtraSerializableProperty(XtraSerializationVisibility.Collection, false, true, false)]
-#endif
 		public TileItemCollection Items {
 			get {
 				// Items is created on first access through the overridable CreateItems.
@@ -66,9 +66,7 @@ namespace DevExpress.XtraEditors {
 		[DefaultValue(null), DXCategory(CategoryName.Data), SmartTagProperty("Tag", "", 0), Editor(typeof(UIObjectEditor), typeof(UITypeEditor)), TypeConverter(typeof(ObjectEditorTypeConverter)), Description("Gets or sets the data associated with a TileGroup object.")]
 #endif
 		public object Tag { get; set; }
-#if !DX_STANDIN
 		[Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-#endif
 		public override ISite Site {
 			get {
 				return base.Site;
@@ -89,9 +87,7 @@ namespace DevExpress.XtraEditors {
 			}
 		}
 		string name = string.Empty;
-#if !DX_STANDIN
 		[Browsable(false), XtraSerializableProperty]
-#endif
 		public virtual string Name {
 			get {
 				string name = GetNameCore();
@@ -114,9 +110,7 @@ namespace DevExpress.XtraEditors {
 		protected virtual TileItemCollection CreateItems() {
 			return new TileItemCollection(this);
 		}
-#if !DX_STANDIN
 		[Browsable(false)]
-#endif
 		public ITileControl Control {
 			get {
 				if(Groups != null)
@@ -168,6 +162,8 @@ namespace DevExpress.XtraEditors {
 		string text = String.Empty;
 #if !DX_STANDIN
 		[DXCategory(CategoryName.Appearance), DefaultValue(""), SmartTagProperty("Text", "Appearance", 0, SmartTagActionType.RefreshAfterExecute), XtraSerializableProperty, Localizable(true), Description("Gets or sets the current TileGroup‘s caption.")]
+#else
+		[DXCategory(CategoryName.Appearance), DefaultValue(""), XtraSerializableProperty, Localizable(true), Description("Gets or sets the current TileGroup‘s caption.")]
 #endif
 		public string Text {
 			get { return text; }
@@ -182,6 +178,8 @@ namespace DevExpress.XtraEditors {
 		bool visible = true;
 #if !DX_STANDIN
 		[DXCategory(CategoryName.Appearance), DefaultValue(true), SmartTagProperty("Visible", "Appearance", 10), XtraSerializableProperty, Description("Gets or sets whether the current TileGroup is visible.")]
+#else
+		[DXCategory(CategoryName.Appearance), DefaultValue(true), XtraSerializableProperty, Description("Gets or sets whether the current TileGroup is visible.")]
 #endif
 		public bool Visible {
 			get { return visible; }

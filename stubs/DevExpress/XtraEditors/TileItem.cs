@@ -1,45 +1,29 @@
-// Stand-in for the DevExpress library: DevExpress.XtraEditors.TileItem.
-using System;
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.TileItem (a tile of a TileControl; its control shows it as a button).
 using System.Collections.Generic;
 using System.ComponentModel;
 
 namespace DevExpress.XtraEditors
 {
-    /// <summary>A tile: its text is the text of its elements; Checked follows the control's ItemCheckMode.</summary>
     public class TileItem : Component
     {
-        bool isChecked;
+        private bool enabled = true;
+        public TileItem() { AppearanceItem = new TileItemAppearances(); Elements = new List<TileItemElement>(); }
+        public TileItemAppearances AppearanceItem { get; private set; }
+        public List<TileItemElement> Elements { get; private set; }
         public int Id { get; set; }
-        public string Name { get; set; } = "";
+        public string Name { get; set; }
         public TileItemSize ItemSize { get; set; }
-        public TileItemAppearances AppearanceItem { get; } = new TileItemAppearances();
-        public List<TileItemElement> Elements { get; } = new List<TileItemElement>();
-        public object Tag { get; set; }
-        public bool Visible { get; set; } = true;
-        public bool Enabled { get; set; } = true;
+        public int RowCount { get; set; }
         public TileGroup Group { get; internal set; }
-        public event EventHandler CheckedChanged;
-
-        public string Text
+        public ITileControl Control { get { return Group?.Control; } }
+        /// <summary>The first element's text.</summary>
+        public string Text { get { return Elements.Count > 0 ? Elements[0].Text : ""; } }
+        public bool Enabled { get { return enabled; } set { enabled = value; Control?.OnPropertiesChanged(); } }
+        public event TileItemClickEventHandler ItemClick;
+        /// <summary>A click on the tile: an enabled tile raises ItemClick.</summary>
+        protected internal virtual void OnItemClick()
         {
-            get { return Elements.Count > 0 ? Elements[0].Text : ""; }
-            set { if (Elements.Count == 0) Elements.Add(new TileItemElement()); Elements[0].Text = value; }
-        }
-
-        public bool Checked
-        {
-            get { return isChecked; }
-            set
-            {
-                if (isChecked == value) return;
-                isChecked = value;
-                if (value && Group?.Control is TileControl tc && tc.ItemCheckMode == TileItemCheckMode.Single)
-                    foreach (TileGroup g in tc.Groups)
-                        foreach (TileItem other in g.Items)
-                            if (other != this) other.Checked = false;
-                CheckedChanged?.Invoke(this, EventArgs.Empty);
-                (Group?.Control as TileControl)?.OnPropertiesChanged();
-            }
+            if (enabled) ItemClick?.Invoke(this, new TileItemEventArgs { Item = this });
         }
     }
 }

@@ -1,11 +1,12 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.TileItemElement.
+using System.Drawing;
+
 namespace DevExpress.XtraEditors
 {
-    /// <summary>One text line of a tile.</summary>
     public class TileItemElement
     {
-        public string Text { get; set; } = "";
-        public TileItemContentAlignment TextAlignment { get; set; }
-        public TileItemAppearances Appearance { get; } = new TileItemAppearances();
+        public string Text { get; set; }
+        public Image Image { get; set; }
+        public TileItemImageScaleMode ImageScaleMode { get; set; }
     }
 }
