@@ -19,7 +19,7 @@ Partial Public Class F_WPV_Material
     ''' <summary>
     ''' The parameters are stored before any loading, because the steps below read these fields.
     ''' </summary>
-    Public Function Run(pReadOnly As Boolean, pIdPlan As Integer, pIdMaterial As Integer) As Boolean
+    Public Function Run(pReadOnly As Boolean, pIdPlan As Integer, Optional pIdMaterial As Integer = 0) As Boolean
         bolReadOnly = pReadOnly
         IdPlan = pIdPlan
         IdMaterial = pIdMaterial

@@ -15,7 +15,7 @@ Partial Public Class F_WPV_Sortiment
     ''' Opens the dialog modally and returns bolChange once it closes. An IdSort of 0 starts a new
     ''' entry straight away.
     ''' </summary>
-    Public Function Run(ByVal pReadOnly As Boolean, ByVal pIdPlan As Integer, ByVal pIdSort As Integer) As Boolean
+    Public Function Run(ByVal pReadOnly As Boolean, ByVal pIdPlan As Integer, Optional ByVal pIdSort As Integer = 0) As Boolean
         bolReadOnly = pReadOnly
         IdPlan = pIdPlan
         IdSort = pIdSort

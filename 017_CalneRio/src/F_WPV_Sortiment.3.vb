@@ -5,6 +5,7 @@ Imports DevExpress.XtraPrinting
 Imports LanviVo
 Imports CalbeTra
 Imports JalviVia
+Imports JalviVia.C_PrintXtra
 Imports DorlaVex
 Imports LanreTo
 Imports DevExpress.XtraGrid.Views.Grid

@@ -175,6 +175,14 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, value));
             }
         }
+        /// <summary>No row is focused (InvalidRowHandle); focusing a row afterwards raises FocusedRowChanged again.</summary>
+        public void FocusInvalidRow()
+        {
+            if (focusedRowHandle == DevExpress.XtraGrid.GridControl.InvalidRowHandle) return;
+            int prev = focusedRowHandle;
+            focusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+            if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, focusedRowHandle));
+        }
         internal void SetFocusedRowFromGrid(int value) { if (value >= 0) FocusedRowHandle = value; }
         public void MoveBy(int delta) { FocusedRowHandle = FocusedRowHandle + delta; }
         /// <summary>The selection is the focused row (one row, when there are rows); GridView adds multi-select.</summary>
