@@ -71,4 +71,9 @@ Partial Public Class F_Adresse_Suchen
         gvAdresse.ClearColumnsFilter()
         gvAdresse.FindFilterText = ""
     End Sub
+
+    ' The ribbon collapses after the full-text search (InitializeBindings).
+    Private Sub frmCollapseRibbon()
+        rcAdrSuche.Minimized = True
+    End Sub
 End Class

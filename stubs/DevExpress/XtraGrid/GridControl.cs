@@ -159,6 +159,7 @@ namespace DevExpress.XtraGrid
             }
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+            if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
         }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }

@@ -173,6 +173,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 focusedRowHandle = value;
                 if (GridControl != null) GridControl.FocusRow(value);
                 if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, value));
+                FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(value, GetRow(value)));
             }
         }
         /// <summary>No row is focused (InvalidRowHandle); focusing a row afterwards raises FocusedRowChanged again.</summary>
@@ -182,7 +183,32 @@ namespace DevExpress.XtraGrid.Views.Base
             int prev = focusedRowHandle;
             focusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
             if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, focusedRowHandle));
+            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(focusedRowHandle, null));
         }
+        public event FocusedRowObjectChangedEventHandler FocusedRowObjectChanged;
+        public event DevExpress.Data.SelectionChangedEventHandler SelectionChanged;
+        int selectionLock;
+        bool selectionChangedLater;
+        /// <summary>Raises SelectionChanged now, or once at EndSelection while a BeginSelection is open.</summary>
+        protected void RaiseSelectionChanged()
+        {
+            if (selectionLock > 0) { selectionChangedLater = true; return; }
+            SelectionChanged?.Invoke(this, new DevExpress.Data.SelectionChangedEventArgs());
+        }
+        public void BeginSelection() { selectionLock++; }
+        public void EndSelection()
+        {
+            if (selectionLock > 0 && --selectionLock == 0 && selectionChangedLater) { selectionChangedLater = false; RaiseSelectionChanged(); }
+        }
+        /// <summary>The handle of the row whose list object is row, or InvalidRowHandle.</summary>
+        public int FindRow(object row)
+        {
+            var l = DataList;
+            int i = l == null || row == null ? -1 : l.IndexOf(row);
+            return i < 0 ? DevExpress.XtraGrid.GridControl.InvalidRowHandle : i;
+        }
+        /// <summary>Without multi-select, selecting a row focuses it.</summary>
+        public virtual void SelectRow(int rowHandle) { if (IsValidRowHandle(rowHandle)) FocusedRowHandle = rowHandle; }
         internal void SetFocusedRowFromGrid(int value) { if (value >= 0) FocusedRowHandle = value; }
         public void MoveBy(int delta) { FocusedRowHandle = FocusedRowHandle + delta; }
         /// <summary>The selection is the focused row (one row, when there are rows); GridView adds multi-select.</summary>
@@ -214,7 +240,7 @@ namespace DevExpress.XtraGrid.Views.Base
             set { viewCriteria = value; if (value == null) ClearColumnsFilter(); else LayoutChanged(); }
         }
         public void ClearSorting() { BeginUpdate(); foreach (var c in Columns) c.SortOrder = ColumnSortOrder.None; EndUpdate(); }
-        public void ClearSelection() { if (GridControl != null) GridControl.ClearSelection(); }
+        public virtual void ClearSelection() { if (GridControl != null) GridControl.ClearSelection(); }
         /// <summary>Column errors are not kept by this stand-in, so there are none to clear.</summary>
         public void ClearColumnErrors() { }
         /// <summary>The print document is made when printing, so nothing is cached to clear.</summary>

@@ -59,13 +59,15 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!OptionsSelection.MultiSelect) return base.GetSelectedRows();
             return selected.Where(IsValidRowHandle).ToArray();
         }
-        public void SelectRow(int rowHandle)
+        public override void SelectRow(int rowHandle)
         {
             if (!IsValidRowHandle(rowHandle)) return;
-            if (OptionsSelection.MultiSelect) { selected.Add(rowHandle); LayoutChanged(); } else FocusedRowHandle = rowHandle;
+            if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
-        public void UnselectRow(int rowHandle) { selected.Remove(rowHandle); LayoutChanged(); }
-        public new void ClearSelection() { selected.Clear(); base.ClearSelection(); }
+        public void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
+        public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
+        public event RowClickEventHandler RowClick;
+        internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
