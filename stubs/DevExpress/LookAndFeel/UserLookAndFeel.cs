@@ -11,6 +11,7 @@ namespace DevExpress.LookAndFeel
         public UserLookAndFeel ActiveLookAndFeel { get { return UseDefaultLookAndFeel && this != Default ? Default : this; } }
         public void SetSkinStyle(string skinName) { SkinName = skinName; }
         public void SetSkinStyle(string skinName, string paletteName) { SkinName = skinName; PaletteName = paletteName; }
+        public void SetSkinStyle(SkinSvgPalette palette) { SkinName = palette.SkinName; PaletteName = palette.Name; }
         public string PaletteName { get; set; }
         public string ActiveSkinName { get { return ActiveLookAndFeel.SkinName; } }
     }

@@ -5,6 +5,7 @@ namespace DevExpress.Utils
 {
     public class SharedImageCollection : Component
     {
+        public static bool AllowModifyingResources { get; set; } = true;
         public SharedImageCollection() { }
         public SharedImageCollection(IContainer container) { container?.Add(this); }
     }
