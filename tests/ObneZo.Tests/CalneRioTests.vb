@@ -66,4 +66,30 @@ Public Class CalneRioTests
         Assert.EndsWith("""", action)
     End Sub
 
+    <Fact>
+    Public Sub SetProxy_TakesTheProxyOfTheIni_AndRefusesOneWithoutPort()
+        Dim ini As String = Path.Combine(_dir, "ObneZo_ini.xml")
+        Dim iniBefore As String = C_SharedData.IniFilePath
+        Dim proxyBefore As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Try
+            ' The ini keys as AppMgr.Main writes them at a first start, here with a proxy switched on.
+            C_SharedData.IniFilePath = ini
+            CyvaTra.C_XML.IniXmlConfigOpen(ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyActive", "1", ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyUrl", "proxy.example", ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyPort", "3128", ini)
+
+            Assert.True(C_WebService.SetProxy())
+            Assert.Equal("http://proxy.example:3128/", Net.WebRequest.DefaultWebProxy.GetProxy(New Uri("http://example.org/")).ToString())
+
+            Dim refused As Boolean = True
+            Dim shown As String = WithMessageLog(Sub() refused = Not C_WebService.SetProxy("proxy.example", 0, "", ""))
+            Assert.True(refused)
+            Assert.Contains("Proxy Eintellungen: Url , Port", shown)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxyBefore
+            C_SharedData.IniFilePath = iniBefore
+        End Try
+    End Sub
+
 End Class

@@ -10,5 +10,14 @@ namespace DevExpress.XtraEditors
         public LabelAutoSizeMode AutoSizeMode { get; set; }
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
+        public bool AllowHtmlString { get; set; }
+        /// <summary>Raised by a click on a label whose text holds a link (&lt;href=...&gt;text&lt;/href&gt;).</summary>
+        public event DevExpress.Utils.HyperlinkClickEventHandler HyperlinkClick;
+        protected override void OnClick(System.EventArgs e)
+        {
+            base.OnClick(e);
+            var m = System.Text.RegularExpressions.Regex.Match(Text ?? "", "<href=([^>]*)>(.*?)</href>");
+            if (m.Success) HyperlinkClick?.Invoke(this, new DevExpress.Utils.HyperlinkClickEventArgs { Link = m.Groups[1].Value, Text = m.Groups[2].Value });
+        }
     }
 }

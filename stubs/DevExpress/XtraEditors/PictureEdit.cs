@@ -14,6 +14,8 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged;
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
+        /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>
+        public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
         public object EditValue { get { return Image; } set { Image = value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
         System.Windows.Forms.ToolTip toolTip;
         string toolTipText = "";

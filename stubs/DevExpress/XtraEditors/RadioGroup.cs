@@ -15,6 +15,8 @@ namespace DevExpress.XtraEditors
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemRadioGroup Properties { get; } = new RepositoryItemRadioGroup();
         public object MenuManager { get; set; }
+        /// <summary>The editor's read-only switch (that of its Properties).</summary>
+        public bool ReadOnly { get { return Properties.ReadOnly; } set { Properties.ReadOnly = value; } }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         public int SelectedIndex

@@ -15,6 +15,10 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemTrackBar Properties { get; private set; }
+        /// <summary>A read-only track bar takes no mouse or key input.</summary>
+        public bool ReadOnly { get { return Properties.ReadOnly; } set { Properties.ReadOnly = value; } }
+        protected override void OnMouseDown(MouseEventArgs e) { if (!ReadOnly) base.OnMouseDown(e); }
+        protected override bool ProcessCmdKey(ref Message msg, Keys keyData) { return ReadOnly || base.ProcessCmdKey(ref msg, keyData); }
         public object EditValue
         {
             get { return editValue; }

@@ -10,5 +10,8 @@ namespace DevExpress.XtraEditors
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public FormIconOptions IconOptions => _iconOptions ?? (_iconOptions = new FormIconOptions(this));
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        /// <summary>The images that HTML text of the form names (kept; no HTML is drawn).</summary>
+        public object HtmlImages { get; set; }
     }
 }

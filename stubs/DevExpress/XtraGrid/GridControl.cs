@@ -168,6 +168,8 @@ namespace DevExpress.XtraGrid
             if (!e.Handled) base.OnKeyPress(e);
         }
         public event ViewFocusEventHandler FocusedViewChanged;
+        /// <summary>Key presses in the cell editor.</summary>
+        public event KeyEventHandler EditorKeyDown;
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
@@ -200,7 +202,7 @@ namespace DevExpress.XtraGrid
             CloseEditor();
             editColumn = column; editRow = rowHandle;
             editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
-            editor.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) CloseEditor(); };
+            editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
             editor.Leave += (s, e) => CloseEditor();
             Controls.Add(editor);
         }
@@ -210,7 +212,11 @@ namespace DevExpress.XtraGrid
             var box = editor;
             editor = null;
             if (View != null && box.Text != Convert.ToString(View.GetRowCellValue(editRow, editColumn)))
-                View.SetRowCellValue(editRow, editColumn, box.Text);
+            {
+                var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(View.GetRowCellValue(editRow, editColumn), box.Text);
+                if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(changing);
+                if (!changing.Cancel) View.SetRowCellValue(editRow, editColumn, changing.NewValue);
+            }
             Controls.Remove(box);
             box.Dispose();
         }

@@ -26,6 +26,9 @@ namespace DevExpress.XtraEditors.Repository
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
         /// <summary>An editor for these settings' kind of value (a text editor here).</summary>
         public virtual BaseEdit CreateEditor() { return new TextEdit(); }
+        /// <summary>Raised by the grid's cell editor before it writes a changed value; Cancel keeps the old one.</summary>
+        public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
+        protected internal void RaiseEditValueChanging(DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(this, e); }
         public void BeginInit() { }
         public void EndInit() { }
     }

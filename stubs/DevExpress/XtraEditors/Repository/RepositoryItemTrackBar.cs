@@ -22,6 +22,10 @@ namespace DevExpress.XtraEditors.Repository
         public int Minimum { get { return min; } set { min = value; if (owner != null) owner.Minimum = value; } }
         public int Maximum { get { return max; } set { max = value; if (owner != null) owner.Maximum = value; } }
         public Orientation Orientation { get { return orientation; } set { orientation = value; if (owner != null) owner.Orientation = value; } }
+        public int SmallChange { get { return owner != null ? owner.SmallChange : small; } set { small = value; if (owner != null) owner.SmallChange = value; } }
+        public int LargeChange { get { return owner != null ? owner.LargeChange : large; } set { large = value; if (owner != null) owner.LargeChange = value; } }
+        public int TickFrequency { get { return owner != null ? owner.TickFrequency : tick; } set { tick = value; if (owner != null) owner.TickFrequency = value; } }
+        int small = 1, large = 5, tick = 1;
         public bool ShowLabels { get; set; }
         public bool AutoSize { get; set; }
         public TrackBarLabelCollection Labels { get; private set; }

@@ -78,6 +78,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowAllowEventHandler GroupRowCollapsing;
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
+        public event RowCellStyleEventHandler RowCellStyle;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }

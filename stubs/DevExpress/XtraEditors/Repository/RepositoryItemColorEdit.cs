@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Repository.RepositoryItemColorEdit.
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemColorEdit : RepositoryItemPopupBase
+    {
+        public bool StoreColorAsInteger { get; set; }
+    }
+}

@@ -1,0 +1,16 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs.
+using System;
+using DevExpress.Utils;
+using DevExpress.XtraGrid.Columns;
+
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class RowCellStyleEventArgs : EventArgs
+    {
+        public RowCellStyleEventArgs(int rowHandle, GridColumn column) { RowHandle = rowHandle; Column = column; }
+        public int RowHandle { get; }
+        public GridColumn Column { get; }
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
+        public object CellValue { get; set; }
+    }
+}
