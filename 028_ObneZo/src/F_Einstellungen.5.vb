@@ -10,6 +10,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraEditors.Repository
 Imports ObraBex
 Imports LanviVo
+Imports WfpLocCore.C_Loc
 Imports LanviVo.c_lib
 Imports WfpLocCore
 Imports DorlaVex

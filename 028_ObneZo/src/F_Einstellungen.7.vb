@@ -2,6 +2,8 @@ Imports LanviVo
 Imports CalbeTra
 Imports DorlaVex
 Imports CalneRio
+Imports LanviVo.C_Comm
+Imports LanviVo.C_Position
 
 Partial Public Class F_Einstellungen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

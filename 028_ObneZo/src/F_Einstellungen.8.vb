@@ -6,6 +6,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Base
 Imports DorlaVex
 Imports DevExpress.XtraGrid.Views.Grid
+Imports C_Layout = LanviVo.C_Layout
 
 Partial Public Class F_Einstellungen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -5,7 +5,7 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraSplashScreen
 Imports DevExpress.Utils.Menu
 Imports DevExpress.LookAndFeel
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_Einstellungen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

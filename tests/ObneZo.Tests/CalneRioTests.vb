@@ -82,10 +82,14 @@ Public Class CalneRioTests
             Assert.True(C_WebService.SetProxy())
             Assert.Equal("http://proxy.example:3128/", Net.WebRequest.DefaultWebProxy.GetProxy(New Uri("http://example.org/")).ToString())
 
-            Dim refused As Boolean = True
-            Dim shown As String = WithMessageLog(Sub() refused = Not C_WebService.SetProxy("proxy.example", 0, "", ""))
-            Assert.True(refused)
-            Assert.Contains("Proxy Eintellungen: Url , Port", shown)
+            Dim log As String = Path.Combine(_dir, "messages.log")
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+            Try
+                Assert.False(C_WebService.SetProxy("proxy.example", 0, "", ""))
+            Finally
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+            End Try
+            Assert.Contains("Proxy Eintellungen: Url , Port", File.ReadAllText(log))
         Finally
             Net.WebRequest.DefaultWebProxy = proxyBefore
             C_SharedData.IniFilePath = iniBefore
