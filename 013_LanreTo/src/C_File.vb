@@ -11,6 +11,11 @@ Imports LanviVo
 ''' </summary>
 Public Class C_File
 
+    ''' <summary>The bytes of a file (028's settings form stores images so).</summary>
+    Public Shared Function GetBytesFromFile(ByVal strFilePath As String) As Byte()
+        Return File.ReadAllBytes(strFilePath)
+    End Function
+
     Public Shared Function CheckFileSize(ByRef strFilePath As String) As Boolean
         Dim intMaxSize As Integer = C_Optionen.GetNumber("MAX_FILE_SIZE")
         If intMaxSize = 0 Then intMaxSize = 20

@@ -73,4 +73,6 @@ Public Enum ucMssgBoxTyp
     ''' Names 028_ObneZo passes: a yes/no question.
     ''' </summary>
     Warning_YesNo = Sicher
+    OK_Only = Info
+    ucOKKopieren = Fehler
 End Enum

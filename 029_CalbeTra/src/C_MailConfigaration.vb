@@ -357,6 +357,12 @@ Public Class C_MailConfigaration
         POP3
         IMAP
         GraphAPI
+        EWS
+        ''' <summary>
+        ''' Other names 028_ObneZo's settings form uses.
+        ''' </summary>
+        POP = POP3
+        MicrosoftGraphApi = GraphAPI
     End Enum
 
     ''' <summary>
@@ -385,6 +391,11 @@ Public Class C_MailConfigaration
         SMTP = 0
         GraphAPI = 1
         EWS = 2
+        ''' <summary>
+        ''' Other names 028_ObneZo's mail settings use: System.Net.Mail and the SMTP client.
+        ''' </summary>
+        DotNet = SMTP_NET
+        SmtpClient = SMTP
     End Enum
     ''' <summary>
     ''' This is False for SMTP_NET.
