@@ -31,12 +31,16 @@ Public Enum ucMssgBoxTyp
     ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
     ''' </summary>
     Kritisch = Fehler
+    OKCancel = Fehler
+    allOkCancel = Fehler
+    OKabbruch = Fehler
     ErrOk = Fehler
     Err = Fehler
     Abbruch = Fehler
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    CriticalError = Fehler
     OK = Info
     ok_ = Info
     Information = Info
@@ -75,4 +79,13 @@ Public Enum ucMssgBoxTyp
     Warning_YesNo = Sicher
     OK_Only = Info
     ucOKKopieren = Fehler
+    ''' <summary>
+    ''' Names the address tabs pass: Disk is the plain OK button, added to an icon type.
+    ''' </summary>
+    Disk = 0
+    MssgBoxError = Fehler
+    OK_Information = Info
+    YesNo_Warning = Sicher
+    ucInformation = Info
+    ucCritical = Fehler
 End Enum

@@ -9,14 +9,14 @@ namespace DevExpress.XtraEditors
     /// <summary>A panel of radio buttons, one for each item of Properties.Items; EditValue is the checked item's value.</summary>
     public class RadioGroup : Panel
     {
+        /// <summary>Properties.ReadOnly: the choice can't be changed.</summary>
+        public bool ReadOnly { get => Properties.ReadOnly; set => Properties.ReadOnly = value; }
         int selectedIndex = -1;
         bool filling;
         public RadioGroup() { Properties.Items.Changed += (s, e) => Fill(); }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemRadioGroup Properties { get; } = new RepositoryItemRadioGroup();
         public object MenuManager { get; set; }
-        /// <summary>The editor's read-only switch (that of its Properties).</summary>
-        public bool ReadOnly { get { return Properties.ReadOnly; } set { Properties.ReadOnly = value; } }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         public int SelectedIndex

@@ -9,8 +9,9 @@ namespace DevExpress.XtraEditors
         private FormIconOptions _iconOptions;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public FormIconOptions IconOptions => _iconOptions ?? (_iconOptions = new FormIconOptions(this));
-        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         /// <summary>The images that HTML text of the form names (kept; no HTML is drawn).</summary>
         public object HtmlImages { get; set; }
     }

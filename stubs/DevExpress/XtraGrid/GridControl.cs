@@ -170,6 +170,7 @@ namespace DevExpress.XtraGrid
         public event ViewFocusEventHandler FocusedViewChanged;
         /// <summary>Key presses in the cell editor.</summary>
         public event KeyEventHandler EditorKeyDown;
+        public event EventHandler<ViewOperationEventArgs> ViewRegistered;
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
@@ -214,7 +215,7 @@ namespace DevExpress.XtraGrid
             if (View != null && box.Text != Convert.ToString(View.GetRowCellValue(editRow, editColumn)))
             {
                 var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(View.GetRowCellValue(editRow, editColumn), box.Text);
-                if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(changing);
+                if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(box, changing);
                 if (!changing.Cancel) View.SetRowCellValue(editRow, editColumn, changing.NewValue);
             }
             Controls.Remove(box);

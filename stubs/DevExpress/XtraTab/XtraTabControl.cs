@@ -8,6 +8,7 @@ namespace DevExpress.XtraTab
         XtraTabPage lastPage;
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
+        public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
         public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { SelectedTab = value; } }
         public int SelectedTabPageIndex { get { return SelectedIndex; } set { SelectedIndex = value; } }
         public event TabPageChangingEventHandler SelectedPageChanging;
@@ -26,5 +27,14 @@ namespace DevExpress.XtraTab
             lastPage = SelectedTabPage;
             SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, lastPage));
         }
+        /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
+        public DevExpress.Utils.DefaultBoolean HeaderAutoFill { get; set; }
+        /// <summary>Where the headers stand, as the TabControl's Alignment.</summary>
+        public TabHeaderLocation HeaderLocation
+        {
+            get { return (TabHeaderLocation)(int)Alignment; }
+            set { Alignment = (TabAlignment)(int)value; }
+        }
+        public new XtraTabPageCollection TabPages { get { return new XtraTabPageCollection(this); } }
     }
 }

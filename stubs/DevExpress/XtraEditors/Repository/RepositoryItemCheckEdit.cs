@@ -7,6 +7,9 @@ namespace DevExpress.XtraEditors.Repository
     {
         private string _caption = "";
         public bool AutoWidth { get; set; }
+        /// <summary>Raised by the in-place check editor of a tree that uses these settings.</summary>
+        public event System.EventHandler CheckedChanged;
+        internal void RaiseCheckedChanged(object editor) { CheckedChanged?.Invoke(editor, System.EventArgs.Empty); }
         /// <summary>The values that stand for checked and unchecked in the edit value.</summary>
         public object ValueChecked { get; set; } = true;
         public object ValueUnchecked { get; set; } = false;
@@ -23,5 +26,6 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.CheckStyles CheckStyle { get; set; }
         public System.Drawing.Image PictureChecked { get; set; }
         public System.Drawing.Image PictureUnchecked { get; set; }
+        public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
     }
 }

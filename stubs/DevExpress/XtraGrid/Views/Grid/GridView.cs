@@ -78,7 +78,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowAllowEventHandler GroupRowCollapsing;
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
-        public event RowCellStyleEventHandler RowCellStyle;
+        public event EventHandler<RowCellStyleEventArgs> RowCellStyle;
+        public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
+        public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
@@ -102,5 +104,18 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             if (OptionsLayout.Columns.StoreLayout) base.RestoreLayoutCore(root);
         }
+        public override bool Editable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
+        public GridOptionsFilter OptionsFilter { get; } = new GridOptionsFilter();
+        /// <summary>The index of the named child relation of the row's table; -1 when it has none.</summary>
+        public int GetRelationIndex(int rowHandle, string relationName)
+        {
+            var drv = GetRow(rowHandle) as System.Data.DataRowView;
+            if (drv == null) return -1;
+            var rels = drv.Row.Table.ChildRelations;
+            for (int i = 0; i < rels.Count; i++) if (rels[i].RelationName == relationName) return i;
+            return -1;
+        }
+        /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
+        public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
     }
 }

@@ -7,10 +7,10 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public class RowCellStyleEventArgs : EventArgs
     {
-        public RowCellStyleEventArgs(int rowHandle, GridColumn column) { RowHandle = rowHandle; Column = column; }
+        public RowCellStyleEventArgs(int rowHandle, GridColumn column, object cellValue) { RowHandle = rowHandle; Column = column; CellValue = cellValue; }
         public int RowHandle { get; }
         public GridColumn Column { get; }
+        public object CellValue { get; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public object CellValue { get; set; }
     }
 }
