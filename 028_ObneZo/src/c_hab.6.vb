@@ -2,7 +2,7 @@ Imports LanviVo
 
 Partial Public Class c_hab
 
-    Public Shared Function OnAusfuhren_ItemClick(
+    Public Overloads Shared Function OnAusfuhren_ItemClick(
         ByVal pParentForm As Form,
         ByVal pIdHabKopf As Integer,
         ByVal pTabName As String,

@@ -6,6 +6,7 @@ namespace DevExpress.XtraEditors
 {
     public class GroupControl : GroupBox, ISupportInitialize
     {
+        public DevExpress.Utils.GroupElementLocation CustomHeaderButtonsLocation { get; set; }
         private bool _showCaption = true;
         private string _caption = "";
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();

@@ -7,6 +7,7 @@ namespace DevExpress.XtraGrid.Columns
 {
     public class GridColumnCollection : Collection<GridColumn>
     {
+        public void AddRange(GridColumn[] columns) { foreach (var c in columns) Add(c); }
         public GridColumnCollection(ColumnView view) { View = view; }
         public ColumnView View { get; private set; }
 

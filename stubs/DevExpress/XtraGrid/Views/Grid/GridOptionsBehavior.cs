@@ -3,6 +3,7 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridOptionsBehavior
     {
+        public bool FocusLeaveOnTab { get; set; }
         public bool AllowIncrementalSearch { get; set; }
         public bool Editable { get; set; } = true;
         public bool ReadOnly { get; set; }

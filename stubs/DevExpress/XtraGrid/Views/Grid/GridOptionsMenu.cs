@@ -3,6 +3,8 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridOptionsMenu
     {
+        public bool ShowAutoFilterRowItem { get; set; } = true;
+        public bool ShowSplitItem { get; set; } = true;
         public bool EnableGroupRowMenu { get; set; } = true;
         public bool EnableColumnMenu { get; set; } = true;
         public bool EnableFooterMenu { get; set; } = true;

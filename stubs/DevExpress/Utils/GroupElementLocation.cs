@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.GroupElementLocation.
+namespace DevExpress.Utils
+{
+    public enum GroupElementLocation
+    {
+        Default, BeforeText, AfterText
+    }
+}
