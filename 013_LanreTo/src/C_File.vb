@@ -11,6 +11,11 @@ Imports LanviVo
 ''' </summary>
 Public Class C_File
 
+    ''' <summary>The bytes of a file (028's settings form stores images so).</summary>
+    Public Shared Function GetBytesFromFile(ByVal strFilePath As String) As Byte()
+        Return File.ReadAllBytes(strFilePath)
+    End Function
+
     ''' <summary>True when another process holds the file open (it can't be opened exclusively); False for a file not there.</summary>
     Public Shared Function IsFileInUse(ByVal pFileName As String) As Boolean
         If Not File.Exists(pFileName) Then Return False

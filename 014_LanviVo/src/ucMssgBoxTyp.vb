@@ -77,6 +77,8 @@ Public Enum ucMssgBoxTyp
     ''' Names 028_ObneZo passes: a yes/no question.
     ''' </summary>
     Warning_YesNo = Sicher
+    OK_Only = Info
+    ucOKKopieren = Fehler
     ''' <summary>
     ''' Names the address tabs pass: Disk is the plain OK button, added to an icon type.
     ''' </summary>

@@ -67,6 +67,36 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
+    Public Sub SetProxy_TakesTheProxyOfTheIni_AndRefusesOneWithoutPort()
+        Dim ini As String = Path.Combine(_dir, "ObneZo_ini.xml")
+        Dim iniBefore As String = C_SharedData.IniFilePath
+        Dim proxyBefore As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Try
+            ' The ini keys as AppMgr.Main writes them at a first start, here with a proxy switched on.
+            C_SharedData.IniFilePath = ini
+            CyvaTra.C_XML.IniXmlConfigOpen(ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyActive", "1", ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyUrl", "proxy.example", ini)
+            CyvaTra.C_XML.IniXmlConfigKey("ProxyPort", "3128", ini)
+
+            Assert.True(C_WebService.SetProxy())
+            Assert.Equal("http://proxy.example:3128/", Net.WebRequest.DefaultWebProxy.GetProxy(New Uri("http://example.org/")).ToString())
+
+            Dim log As String = Path.Combine(_dir, "messages.log")
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+            Try
+                Assert.False(C_WebService.SetProxy("proxy.example", 0, "", ""))
+            Finally
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+            End Try
+            Assert.Contains("Proxy Eintellungen: Url , Port", File.ReadAllText(log))
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxyBefore
+            C_SharedData.IniFilePath = iniBefore
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub F_A_T_KLST_NewThenSave_ThroughTheJoinedButtonEvents_WritesTheRow()
         Dim log As String = Path.Combine(_dir, "messages.log")
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
