@@ -322,7 +322,7 @@ Partial Public Class F_A_T_KLR_BETRIEBSNR
             Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = sender
             Dim pt As New System.Drawing.Point
             pt = gv.GridControl.PointToClient(Control.MousePosition)
-            Dim info As DevExpress.XtraGrid.Views.Grid.GridHitInfo
+            Dim info As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
             info = gv.CalcHitInfo(pt)
             If info.InRow = True Then
                 bbiBearbeiten.PerformClick()
