@@ -123,6 +123,12 @@ Partial Public Class C_GeoData
         _EPSG = If(_Standrd_SRID = 0, WGS84_EPSG, _Standrd_SRID)
     End Sub
 
+    ''' <summary>The same for geometry stored as well-known text (GEO_TEXT columns).</summary>
+    Public Function ConvertToWGS84(wkt As String, srid As Integer) As GeoObject
+        If String.IsNullOrEmpty(wkt) Then Return New GeoObject(New List(Of GeoElement), "")
+        Return ConvertToWGS84(New NetTopologySuite.IO.WKBWriter().Write(New NetTopologySuite.IO.WKTReader().Read(wkt)), srid)
+    End Function
+
     Public Function ConvertToWGS84(data As Byte(), srid As Integer) As GeoObject
         Dim geoObj As New GeoObject(New List(Of GeoElement), "")
         If data Is Nothing Then

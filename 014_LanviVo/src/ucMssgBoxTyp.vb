@@ -43,6 +43,8 @@ Public Enum ucMssgBoxTyp
     CriticalError = Fehler
     OK = Info
     ok_ = Info
+    OKOnly = Info
+    Info_OK = Info
     Information = Info
     JaNein = Sicher
     Frage = Sicher

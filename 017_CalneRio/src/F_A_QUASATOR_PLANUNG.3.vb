@@ -34,7 +34,7 @@ Partial Public Class F_A_QUASATOR_PLANUNG
 
         ' Every key read through ColString.Item below must be in this list, because
         ' Collection.Item throws on a missing key.
-        ColString = C_Loc.LoadColString(spcNr:=2, spcColList:="6,262,317,318,319,320,321,322,323,324,325,611,989")
+        ColString = C_Loc.LoadColString(2, "6,262,317,318,319,320,321,322,323,324,325,611,989")
 
         With gvQuasator
             For i As Integer = 0 To .Columns.Count - 1

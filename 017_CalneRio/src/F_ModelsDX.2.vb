@@ -132,9 +132,9 @@ Partial Public Class F_ModelsDX
 
         ' For these relation prefixes, the global and sub-level checkboxes are read-only whatever
         ' the settings say.
-        If Left(strRelation, 11) = "CURSOR_HAB_" Or
-            Left(strRelation, 17) = "FOLGE_FELDER_HAB_" Or
-            Left(strRelation, 7) = "HAB_LOS" Then
+        If Strings.Left(strRelation, 11) = "CURSOR_HAB_" Or
+            Strings.Left(strRelation, 17) = "FOLGE_FELDER_HAB_" Or
+            Strings.Left(strRelation, 7) = "HAB_LOS" Then
 
             tlcChkGlobal.OptionsColumn.ReadOnly = True
             tlcChkSubLevel.OptionsColumn.ReadOnly = True

@@ -77,3 +77,32 @@ Partial Public Class F_ModelsDX
     End Sub
 
 End Class
+
+Partial Public Class F_ModelsDX
+
+    ''' <summary>Save, rename and delete work on a selected model only. No piece held this member.</summary>
+    Private Sub EnableButtons(ByVal pNode As DevExpress.XtraTreeList.Nodes.TreeListNode)
+        Dim bolNode As Boolean = pNode IsNot Nothing
+        bbiSpeichern.Enabled = bolNode
+        bbiLoschen.Enabled = bolNode
+        bbiRename.Enabled = bolNode
+    End Sub
+
+    ''' <summary>
+    ''' An Abschlag model ("RECH_ABSCHLAG", "VERTRAG_ABSCHLAG" or "ANGEBOT_ABSCHLAG" followed by the head's ID)
+    ''' keeps the head's deduction lines as MODELS_ABSCHLAG rows, which C_Abschlag copies back. No piece held this member.
+    ''' </summary>
+    Private Sub SaveAbschlagModel(ByVal ID_Models As Integer)
+        Dim strTab As String = ""
+        For Each t As String In New String() {"RECH_ABSCHLAG", "VERTRAG_ABSCHLAG", "ANGEBOT_ABSCHLAG"}
+            If Mid(strModels, 1, t.Length) = t Then strTab = t
+        Next
+        If strTab = "" Then Exit Sub
+        Dim strKopf As String = "ID_" & strTab.Replace("_ABSCHLAG", "") & "_KOPF"
+        Dim strCols As String = "ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,BASISWERT_VON,BASISWERT_BIS,ERLOESRELEVANT"
+        DorlaVex.C_Data.ExecuteSQL("DELETE FROM MODELS_ABSCHLAG WHERE ID_MODELS = @ID", New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID", ID_Models)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS_ABSCHLAG (ID_MODELS," & strCols & ") SELECT @ID," & strCols & " FROM " & strTab & " WHERE " & strKopf & " = @KOPF ORDER BY LINE",
+                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID", ID_Models), DorlaVex.C_Data.ParBindInt32("KOPF", CInt("0" & Mid(strModels, strTab.Length + 1)))})
+    End Sub
+
+End Class

@@ -111,6 +111,9 @@ namespace GMap.NET
         /// <summary>The customised build's info text of a polygon or route (kept, not drawn).</summary>
         public string TextPolygon { get; set; }
         public List<PointLatLng> Points { get; private set; }
+        public object Tag { get; set; }
+        public PointLatLng? From { get { return Points.Count > 0 ? Points[0] : (PointLatLng?)null; } }
+        public PointLatLng? To { get { return Points.Count > 0 ? Points[Points.Count - 1] : (PointLatLng?)null; } }
         public double Distance
         {
             get

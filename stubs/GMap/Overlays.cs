@@ -82,7 +82,6 @@ namespace GMap.NET.WindowsForms
         void Init() { Stroke = (Pen)DefaultStroke.Clone(); IsVisible = true; IsHitTestVisible = false; }
         public GMapOverlay Overlay { get; internal set; }
         public Pen Stroke { get; set; }
-        public object Tag { get; set; }
         public bool IsVisible { get; set; }
         public bool IsHitTestVisible { get; set; }
         public bool IsMouseOver { get; internal set; }
@@ -97,7 +96,6 @@ namespace GMap.NET.WindowsForms
         public GMapOverlay Overlay { get; internal set; }
         public Pen Stroke { get; set; }
         public Brush Fill { get; set; }
-        public object Tag { get; set; }
         public bool IsVisible { get; set; }
         public bool IsHitTestVisible { get; set; }
         public bool IsMouseOver { get; internal set; }

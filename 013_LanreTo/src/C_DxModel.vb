@@ -1,0 +1,39 @@
+Imports System.IO
+Imports DorlaVex
+
+''' <summary>
+''' Grid layouts stored with a model row: F_ModelsDX saves the view's layout stream with the MODELS row,
+''' the forms restore it by the model's ID. No file held this class.
+''' </summary>
+Public Class C_DxModel
+
+    Public Shared Sub DxModelSave(ByVal pStream As Stream, ByVal pStream2 As Stream, ByVal pIdModels As Integer)
+        C_Data.ExecuteSQL("UPDATE MODELS SET MODEL_STREAM = @S1, MODEL_STREAM2 = @S2 WHERE ID = @ID",
+                          New Microsoft.Data.SqlClient.SqlParameter() {
+                            C_Data.ParBindVarBinary("S1", StreamBytes(pStream)),
+                            C_Data.ParBindVarBinary("S2", StreamBytes(pStream2)),
+                            C_Data.ParBindInt32("ID", pIdModels)})
+    End Sub
+
+    Public Function GridModelLoad(ByVal pGrid As DevExpress.XtraGrid.GridControl, ByVal pIdModel As Object) As Boolean
+        Dim id As Integer
+        If pGrid Is Nothing OrElse pIdModel Is Nothing OrElse Not Integer.TryParse(pIdModel.ToString, id) OrElse id = 0 Then Return False
+        Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM FROM MODELS WHERE ID = @ID",
+                                           New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", id)})
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return False
+        Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
+            pGrid.MainView.RestoreLayoutFromStream(ms)
+        End Using
+        Return True
+    End Function
+
+    Private Shared Function StreamBytes(ByVal pStream As Stream) As Object
+        If pStream Is Nothing Then Return DBNull.Value
+        If pStream.CanSeek Then pStream.Position = 0
+        Using ms As New MemoryStream()
+            pStream.CopyTo(ms)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+End Class
