@@ -44,6 +44,7 @@ Public Enum ucMssgBoxTyp
     OK = Info
     ok_ = Info
     OKOnly = Info
+    mssgbtbOK = Fehler
     Info_OK = Info
     Information = Info
     JaNein = Sicher

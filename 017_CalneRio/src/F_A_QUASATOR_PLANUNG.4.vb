@@ -303,3 +303,14 @@ Partial Public Class F_A_QUASATOR_PLANUNG
         bbiNeu.Tag = ""
     End Sub
 End Class
+
+Partial Public Class F_A_QUASATOR_PLANUNG
+
+    ''' <summary>The planning map starts on the default position with the sites' overlay; RefreshGmap fills it. No piece held this member.</summary>
+    Private Sub InitGMap()
+        gmcGMap.Overlays.Clear()
+        gmcGMap.Overlays.Add(gOverlay)
+        gmcGMap.Position = C_Map.GetDefaultPosition
+    End Sub
+
+End Class

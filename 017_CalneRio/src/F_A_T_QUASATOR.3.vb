@@ -11,7 +11,7 @@ Imports JalviVia.C_GridDX
 Imports JalviVia.C_Layout
 Imports ValvaLia
 Imports DorlaVex.C_Data
-Imports ZenroRa.C_Map
+Imports CalneRio.C_Map
 
 
 Partial Public Class F_A_T_QUASATOR

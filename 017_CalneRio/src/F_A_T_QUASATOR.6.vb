@@ -220,3 +220,52 @@ Partial Public Class F_A_T_QUASATOR
     End Class
 
 End Class
+
+Partial Public Class F_A_T_QUASATOR
+
+    ''' <summary>The map of the sites: the user's map provider, the default position, the tooltip setting (as F_EUDR). No piece held this member.</summary>
+    Private Sub InitGMap()
+        MapControl.Overlays.Clear()
+        MapControl.Overlays.Add(gOverlay)
+
+        Dim strProvider As String = ""
+        Dim dt As DataTable = DorlaVex.C_Data.Table("midetor_USERS_SEL", DorlaVex.C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User))
+        If dt.Rows.Count <> 0 Then
+            strProvider = dt.Rows(0).Item("GMAP_PROVIDER").ToString
+        End If
+
+        ucMap.InitMapProvider(C_Map.GetGmapProviders())
+        ucMap.InitMapLayerProvider(C_Map.GetGmapCustomLayersProviders())
+        ucMap.SetMapAccessMode(C_Optionen.GetText("GMAP_ACCESS_MODE"))
+        ucMap.SetMapProvider(strProvider)
+        MapControl.Position = C_Map.GetDefaultPosition
+        ucMap.IsTooltipVisible = C_Map.GetTooltipVisibility()
+
+        AddHandler ucMap.Map_TooltipVisibilityChanged, Sub() C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
+        AddHandler ucMap.Map_ProviderChanged, AddressOf C_Map.SetUserMapProvider
+    End Sub
+
+    ''' <summary>
+    ''' One shape of a shapefile row (GEO_TYP, SQL_GEO) becomes a GEO_POSITION row linked to the site by T_QUASATOR_GEO,
+    ''' as F_A_T_GEMARKUNG does for its T_GEMARKUNG_GEO. Returns the new link's ID, 0 for a shape type the map does not keep.
+    ''' No piece held this member.
+    ''' </summary>
+    Private Function GeoObject_InsertFromShp(pIdQuasator As String, drData As DataRow) As Integer
+        Select Case drData("GEO_TYP").ToString.ToLower
+            Case "point", "multipoint", "line", "linestring", "polygon"
+            Case Else
+                C_MssgBox.Meldung("FE-GL-23{" & drData("GEO_TYP").ToString & "}", ucMssgBoxTyp.Critical, "", "")
+                Return 0
+        End Select
+
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & drData("SQL_GEO").ToString & ")",
+                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)})
+        Dim idGeo As Integer = CInt(DorlaVex.C_Data.Table("SELECT IDENT_CURRENT('GEO_POSITION')").Rows(0)(0))
+
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR,ID_GEO_POSITION) VALUES (@ID_T_QUASATOR,@ID_GEO_POSITION)",
+                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID_T_QUASATOR", CInt("0" & pIdQuasator)),
+                                                                               DorlaVex.C_Data.ParBindInt32("ID_GEO_POSITION", idGeo)})
+        Return CInt(DorlaVex.C_Data.Table("SELECT IDENT_CURRENT('T_QUASATOR_GEO')").Rows(0)(0))
+    End Function
+
+End Class

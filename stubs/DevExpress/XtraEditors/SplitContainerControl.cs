@@ -11,6 +11,11 @@ namespace DevExpress.XtraEditors
             get { return Orientation == Orientation.Vertical; }
             set { Orientation = value ? Orientation.Vertical : Orientation.Horizontal; }
         }
+        SplitGroupPanel panel1, panel2;
+        /// <summary>The first panel's content; it fills the split container's first panel.</summary>
+        public new SplitGroupPanel Panel1 { get { if (panel1 == null) { panel1 = new SplitGroupPanel(); base.Panel1.Controls.Add(panel1); } return panel1; } }
+        /// <summary>The second panel's content; it fills the split container's second panel.</summary>
+        public new SplitGroupPanel Panel2 { get { if (panel2 == null) { panel2 = new SplitGroupPanel(); base.Panel2.Controls.Add(panel2); } return panel2; } }
         public int SplitterPosition { get { return SplitterDistance; } set { if (value > 0) SplitterDistance = value; } }
         /// <summary>Which panels show; the other one is collapsed.</summary>
         public SplitPanelVisibility PanelVisibility

@@ -191,6 +191,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Drops the focused row while it is a new row that was never saved (its DataRow is still Added and unchanged by the user).</summary>
         public void CancelUpdateCurrentRow() { CloseEditor(); var row = GetDataRow(FocusedRowHandle); if (row != null && row.RowState == System.Data.DataRowState.Added) row.RejectChanges(); }
 
+        /// <summary>The text the filter panel shows: the active filter.</summary>
+        public string FilterPanelText { get { return ActiveFilterString; } }
         /// <summary>The column filters joined by "And", e.g. "[Name] = 'abc' And [Qty] = '5'".</summary>
         public string ActiveFilterString
         {

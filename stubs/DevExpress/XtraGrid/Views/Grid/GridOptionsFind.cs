@@ -1,9 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsFind.
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridOptionsFind
+    public class GridOptionsFind : DevExpress.XtraGrid.Views.Base.ColumnViewOptionsFind
     {
-        public bool AlwaysVisible { get; set; }
         public bool AllowFindPanel { get; set; } = true;
         public int FindDelay { get; set; } = 1000;
         public DevExpress.XtraEditors.FindMode FindMode { get; set; } = DevExpress.XtraEditors.FindMode.Default;

@@ -1,7 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsView.
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridOptionsView
+    public class GridOptionsView : DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView
     {
         public bool ShowGroupPanel { get; set; } = true;
         public bool ShowAutoFilterRow { get; set; }
@@ -13,7 +13,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool UseParentAutoScaleFactor { get; set; }
         public NewItemRowPosition NewItemRowPosition { get; set; } = NewItemRowPosition.None;
         public bool ShowViewCaption { get; set; }
-        public DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode ShowFilterPanelMode { get; set; }
         public bool ShowColumnHeaders { get; set; } = true;
         public bool ShowIndicator { get; set; } = true;
     }

@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.SplitGroupPanel.
+using System.Windows.Forms;
+
+namespace DevExpress.XtraEditors
+{
+    /// <summary>A panel of a SplitContainerControl: fills the split container's own panel and keeps its MinSize.</summary>
+    public class SplitGroupPanel : Panel
+    {
+        public SplitGroupPanel() { Dock = DockStyle.Fill; }
+        public int MinSize { get; set; }
+    }
+}

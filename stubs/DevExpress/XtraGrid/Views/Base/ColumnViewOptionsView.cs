@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView.
+namespace DevExpress.XtraGrid.Views.Base
+{
+    public class ColumnViewOptionsView
+    {
+        public ShowFilterPanelMode ShowFilterPanelMode { get; set; }
+    }
+}
