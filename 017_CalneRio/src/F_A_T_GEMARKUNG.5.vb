@@ -142,7 +142,7 @@ Partial Public Class F_A_T_GEMARKUNG
                                              & "  SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0))
 
     intID_KO = CInt(DorlaVex.c_data.Table(" INSERT INTO T_GEMARKUNG_GEO  " _
-                            & " (ID_T_GEMARKUNG, TYP, INFO)  VALUES ( " & IdKopf & " , '" & GeoTyp & "', " & If(strAdresse = "", "NULL", "'" & Replace(Left(strAdresse, 200), "'", "''") & "'") & " )" _
+                            & " (ID_T_GEMARKUNG, TYP, INFO)  VALUES ( " & IdKopf & " , '" & GeoTyp & "', " & If(strAdresse = "", "NULL", "'" & Replace(Strings.Left(strAdresse, 200), "'", "''") & "'") & " )" _
                             & " SELECT IDENT_CURRENT('T_GEMARKUNG_GEO')  ").Rows(0)(0).ToString)
 
     DorlaVex.c_data.ExecuteSQL("UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = " & XX & " WHERE ID = " & intID_KO & "")

@@ -248,3 +248,108 @@ Partial Public Class F_A_T_GEMARKUNG
     End Sub
 
 End Class
+
+Partial Public Class F_A_T_GEMARKUNG
+
+    ''' <summary>
+    ''' The districts' shapes of the grid's rows on the map (as ucAdrTabGemarkung, in batches of 400 IDs); with none,
+    ''' zoom 12 on the default position. No piece held this member.
+    ''' </summary>
+    Private Sub RefreshGmap(zoomToAll As Boolean)
+        MapControl.Overlays.Clear()
+        gOverlay.Clear()
+        MapControl.Overlays.Add(gOverlay)
+        If Not tgsShowMap.Checked Then Exit Sub
+
+        Dim ids As New List(Of String)
+        For c As Integer = 0 To gvGemarkung.DataRowCount - 1
+            ids.Add(gvGemarkung.GetDataRow(c).Item("ID").ToString)
+        Next
+        For i As Integer = 0 To ids.Count - 1 Step 400
+            Dim sIDs As String = String.Join(",", ids.Skip(i).Take(400).ToArray)
+            C_Map.AddGeoObjects(C_Data.Table("wfp_T_GEMARKUNG_GEO_SEL", {C_Data.ParBindNVarCh("IDs", sIDs.Length, sIDs)}), gOverlay)
+        Next
+
+        If gOverlay.Markers.Count > 0 Or gOverlay.Polygons.Count > 0 Or gOverlay.Routes.Count > 0 Then
+            If gvGemarkung.FocusedRowHandle >= 0 Then SelectGeoObject(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle).Item("ID").ToString)
+            If zoomToAll Then MapControl.ZoomAllGeoObjects()
+        Else
+            MapControl.Zoom = 12
+            MapControl.Position = C_Map.GetDefaultPosition
+        End If
+    End Sub
+
+    ''' <summary>The map's tooltip switch is kept as the user's setting. No piece held this member.</summary>
+    Private Sub Save_Tooltipvibile()
+        C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
+    End Sub
+
+    ''' <summary>
+    ''' Shapes drawn on the map for a district: a polygon or a line is one T_GEMARKUNG_GEO row, each point or text its own
+    ''' (as F_A_T_QUASATOR stores its sites' shapes). No piece held this member.
+    ''' </summary>
+    Private Sub SaveGeoData(ByVal ID_T_GEMARKUNG As Integer, geoTyp As String, ByVal lPoints As List(Of C_GmapPoint))
+        If lPoints.Count = 0 Then Exit Sub
+        Dim geoD As New GalleZa.C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
+        Dim geoPoints As New List(Of GalleZa.GeoPoint)
+        For i As Integer = 0 To lPoints.Count - 1
+            geoPoints.Add(New GalleZa.GeoPoint(lPoints(i).Latitude, lPoints(i).Longtitude))
+        Next
+
+        Select Case geoTyp
+            Case "POLYGON"
+                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude Or lPoints(0).Longtitude <> lPoints(lPoints.Count - 1).Longtitude Then
+                    geoPoints.Add(New GalleZa.GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
+                End If
+                InsertGeo(ID_T_GEMARKUNG, "POLYGON", "", geoD.GetSQL_Geometry_Polygon(geoPoints))
+            Case "LINE"
+                InsertGeo(ID_T_GEMARKUNG, "LINESTRING", "", geoD.GetSQL_Geometry_Line(geoPoints))
+            Case Else
+                For j As Integer = 0 To geoPoints.Count - 1
+                    InsertGeo(ID_T_GEMARKUNG, If(geoTyp = "TEXT", "TEXT", "POI"), lPoints(j).Name, geoD.GetSQL_Geometry_Point(geoPoints(j)))
+                Next
+        End Select
+        RefreshGmap(False)
+    End Sub
+
+    Private Sub InsertGeo(ID_T_GEMARKUNG As Integer, strTyp As String, strInfo As String, strSqlGeo As String)
+        C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & strSqlGeo & ")",
+                          {C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)})
+        Dim idGeo As Integer = CInt(C_Data.Table("SELECT IDENT_CURRENT('GEO_POSITION')").Rows(0)(0))
+        C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG_GEO (ID_T_GEMARKUNG,TYP,INFO,ID_GEO_POSITION) VALUES (@ID_T_GEMARKUNG,@TYP,@INFO,@ID_GEO_POSITION)",
+                          {C_Data.ParBindInt32("ID_T_GEMARKUNG", ID_T_GEMARKUNG), C_Data.ParBindNVarCh("TYP", 20, strTyp),
+                           C_Data.ParBindNVarCh("INFO", 200, Strings.Left(strInfo, 200), True), C_Data.ParBindInt32("ID_GEO_POSITION", idGeo)})
+    End Sub
+
+    ''' <summary>
+    ''' A district made from a survey-office (BEV) query row: cadastral community, plot number, fraction, area and the
+    ''' query's position; the address, when given, becomes its owner. Returns the new district's ID, 0 when the query row
+    ''' is not there. No piece held this member.
+    ''' </summary>
+    Private Function InitNewGemarkung(pIdBevAbfragen As Integer, pIdAdr As Integer) As Integer
+        Dim dt As DataTable = C_Data.Table("SELECT KATASTRALGEMEINDE, GRUNDST_NR, ZAEHLER, NENNER, FLAECHE, ID_GEO_POSITION FROM BEV_ABFRAGEN WHERE ID = @ID",
+                                           {C_Data.ParBindInt32("ID", pIdBevAbfragen)})
+        If dt.Rows.Count = 0 Then Return 0
+        Dim dr As DataRow = dt.Rows(0)
+
+        Dim intID As Integer = CInt(C_Data.Table("SELECT ISNULL(MAX(ID),0) + 1 FROM T_GEMARKUNG").Rows(0)(0))
+        C_Data.Table("wfp_T_GEMARKUNG_INS", {C_Data.ParBindInt32("ID", intID), C_Data.ParBindInt32("ID_ACL_ORG", C_SharedData.ID_ACL)})
+        C_Data.ExecuteSQL("UPDATE T_GEMARKUNG SET GEMARKUNG = @GEMARKUNG, FLURSTUECK = @FLURSTUECK, ZAEHLER = @ZAEHLER, NENNER = @NENNER, HEKTAR = @HEKTAR WHERE ID = @ID",
+                          {C_Data.ParBindNVarCh("GEMARKUNG", 100, dr("KATASTRALGEMEINDE").ToString, True),
+                           C_Data.ParBindNVarCh("FLURSTUECK", 50, dr("GRUNDST_NR").ToString, True),
+                           C_Data.ParBindInt32("ZAEHLER", If(IsDBNull(dr("ZAEHLER")), DBNull.Value, dr("ZAEHLER"))),
+                           C_Data.ParBindInt32("NENNER", If(IsDBNull(dr("NENNER")), DBNull.Value, dr("NENNER"))),
+                           C_Data.ParBindDec("HEKTAR", 18, 4, If(IsDBNull(dr("FLAECHE")), "", (CDec(dr("FLAECHE")) / 10000D).ToString)),
+                           C_Data.ParBindInt32("ID", intID)})
+        If Not IsDBNull(dr("ID_GEO_POSITION")) Then
+            C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG_GEO (ID_T_GEMARKUNG,TYP,ID_GEO_POSITION) VALUES (@ID_T_GEMARKUNG,'POLYGON',@ID_GEO_POSITION)",
+                              {C_Data.ParBindInt32("ID_T_GEMARKUNG", intID), C_Data.ParBindInt32("ID_GEO_POSITION", dr("ID_GEO_POSITION"))})
+        End If
+        If pIdAdr <> 0 Then
+            C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_T_GEMARKUNG, ID_ADR_WB) VALUES (@ID_T_GEMARKUNG, @ID_ADR_WB)",
+                              {C_Data.ParBindInt32("ID_T_GEMARKUNG", intID), C_Data.ParBindInt32("ID_ADR_WB", pIdAdr)})
+        End If
+        Return intID
+    End Function
+
+End Class

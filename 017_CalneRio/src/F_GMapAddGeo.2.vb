@@ -164,7 +164,7 @@ Partial Public Class F_GMapAddGeo
 
         MapControl.Overlays.Add(goObject)
         ucMap.IsTooltipVisible = C_Map.GetTooltipVisibility()
-        AddHandler ucMap.Map_TooltipVisibilityChanged, AddressOf SetTooltipVisibility
+        AddHandler ucMap.Map_TooltipVisibilityChanged, AddressOf C_Map.SetTooltipVisibility
 
         ' The provider choice is stored for the user right away, even if the dialog is later
         ' cancelled.

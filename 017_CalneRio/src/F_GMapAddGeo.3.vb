@@ -75,19 +75,19 @@ Partial Public Class F_GMapAddGeo
                 ' Polygon and line vertices all share strGeoGuid, so they form one element. POINT,
                 ' TEXT, PICTURE and SYMBOL get a new Guid per click.
                 ZenroRa.C_GMapComm.SetLineMarker(pointPosition, New ZenroRa.GeoTag("POLYGON", strGeoGuid, IdTable, $""), goObject)
-                Call RepaintGeoPolygon()
+                Call RepaintGeoPolygon(True)
             Case "LINE"
                 ZenroRa.C_GMapComm.SetLineMarker(pointPosition, New ZenroRa.GeoTag("LINE", strGeoGuid, IdTable, $""), goObject)
-                Call RepaintGeoLine()
+                Call RepaintGeoLine(True)
             Case "POINT"
                 ' Single-POI mode skips the description prompt and stores an empty description.
                 If Not singlePoiOnly Then fInfo = InputBox("Geben Sie eine Beschreibung ein:", $"POI-Information zu {ZenroRa.C_GMapComm.CalcGMS(pointPosition.Lat)} {ZenroRa.C_GMapComm.CalcGMS(pointPosition.Lng)}")
                 Dim NewPoiMarker As GMap.NET.WindowsForms.GMapMarker = ZenroRa.C_GMapComm.SetPoint(pointPosition, fInfo, New ZenroRa.GeoTag("POINT", Guid.NewGuid.ToString, IdTable, $""), goObject)
-                Call C_Map.SetPoiAppearance(NewPoiMarker)
+                Call C_Map.SetPoiAppearance(NewPoiMarker, True)
             Case "TEXT"
                 fInfo = InputBox("Geben Sie eine Beschreibung ein:", $"POI-Information zu {ZenroRa.C_GMapComm.CalcGMS(pointPosition.Lat)} {ZenroRa.C_GMapComm.CalcGMS(pointPosition.Lng)}")
                 Dim NewText As GMap.NET.WindowsForms.Markers.GMapMarkerLabel = ZenroRa.C_GMapComm.SetTextfield(pointPosition, fInfo, New ZenroRa.GeoTag("TEXT", Guid.NewGuid.ToString, IdTable, $""), goObject)
-                Call C_Map.SetTextAppearance(NewText)
+                Call C_Map.SetTextAppearance(NewText, True)
             Case "PICTURE"
                 Dim filenameEx As String
                 Using fd As New OpenFileDialog

@@ -10,6 +10,8 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>The value (here the text); editors with a typed value override it.</summary>
         public virtual object EditValue { get { return Text; } set { Text = value == null ? "" : Convert.ToString(value); } }
+        /// <summary>True once the user changed the value.</summary>
+        public bool IsModified { get; set; }
         public virtual bool IsNullValue(object value) { return value == null || value is DBNull; }
         /// <summary>The editor's settings; each editor gives its own kind.</summary>
         public DevExpress.XtraEditors.Repository.RepositoryItem Properties { get { return PropertiesCore; } }

@@ -29,7 +29,6 @@ namespace DevExpress.XtraEditors
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public string ErrorText { get; set; }
         public object OldEditValue { get; private set; }
-        public bool IsModified { get; set; }
         /// <summary>The value; setting it shows its display text and raises EditValueChanging/EditValueChanged.</summary>
         [DefaultValue(null), Bindable(true)]
         public override object EditValue

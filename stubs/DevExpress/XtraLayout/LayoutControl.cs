@@ -37,6 +37,18 @@ namespace DevExpress.XtraLayout
                 if (g != null) Place(g, at);
             }
         }
+        /// <summary>Adds a control with its caption as an item of the root group, below the items already there.</summary>
+        public LayoutControlItem AddItem(string text, Control control)
+        {
+            if (root == null) root = new LayoutControlGroup();
+            int y = 0;
+            foreach (BaseLayoutItem i in root.Items) y = Math.Max(y, i.Location.Y + i.Size.Height);
+            var item = new LayoutControlItem { Text = text, Control = control, Location = new Point(0, y), Size = new Size(ClientSize.Width, control.Height) };
+            Controls.Add(control);
+            root.Items.Add(item);
+            PerformLayout();
+            return item;
+        }
         public void BeginInit() { }
         public void EndInit() { PerformLayout(); }
     }

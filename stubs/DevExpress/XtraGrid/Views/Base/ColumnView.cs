@@ -260,5 +260,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual bool Editable { get { return true; } }
         /// <summary>Redraws the rows from the data source.</summary>
         public void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
+        public void BeginDataUpdate() { BeginUpdate(); }
+        public void EndDataUpdate() { EndUpdate(); RefreshData(); }
+        public void RefreshRow(int rowHandle) { RefreshData(); }
+        /// <summary>The cell editor in use; the stand-in edits cells in a plain text box, so there is none.</summary>
+        public DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return null; } }
     }
 }

@@ -25,6 +25,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridOptionsMenu OptionsMenu { get; } = new GridOptionsMenu();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
         public GridOptionsFind OptionsFind { get; } = new GridOptionsFind();
+        public GridOptionsDetail OptionsDetail { get; } = new GridOptionsDetail();
         public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
         public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
