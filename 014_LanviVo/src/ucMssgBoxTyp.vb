@@ -43,6 +43,9 @@ Public Enum ucMssgBoxTyp
     CriticalError = Fehler
     OK = Info
     ok_ = Info
+    OKOnly = Info
+    mssgbtbOK = Fehler
+    Info_OK = Info
     Information = Info
     JaNein = Sicher
     Frage = Sicher

@@ -225,6 +225,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Drops the focused row while it is a new row that was never saved (its DataRow is still Added and unchanged by the user).</summary>
         public void CancelUpdateCurrentRow() { CloseEditor(); var row = GetDataRow(FocusedRowHandle); if (row != null && row.RowState == System.Data.DataRowState.Added) row.RejectChanges(); }
 
+        /// <summary>The text the filter panel shows: the active filter.</summary>
+        public string FilterPanelText { get { return ActiveFilterString; } }
         /// <summary>The column filters joined by "And", e.g. "[Name] = 'abc' And [Qty] = '5'".</summary>
         public string ActiveFilterString
         {
@@ -292,5 +294,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual bool Editable { get { return true; } }
         /// <summary>Redraws the rows from the data source.</summary>
         public void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
+        public void BeginDataUpdate() { BeginUpdate(); }
+        public void EndDataUpdate() { EndUpdate(); RefreshData(); }
+        public void RefreshRow(int rowHandle) { RefreshData(); }
+        /// <summary>The cell editor in use; the stand-in edits cells in a plain text box, so there is none.</summary>
+        public DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return null; } }
     }
 }
