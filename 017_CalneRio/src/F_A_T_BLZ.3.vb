@@ -223,7 +223,7 @@ Partial Public Class F_A_T_BLZ : Inherits DevExpress.XtraBars.Ribbon.RibbonForm
         End If
 
         Dim strSQL As String
-        Dim prmSQL() As SqlClient.SqlParameter
+        Dim prmSQL() As Microsoft.Data.SqlClient.SqlParameter
         Dim IDSpeicher As Integer
 
 

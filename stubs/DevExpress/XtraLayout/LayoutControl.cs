@@ -37,6 +37,19 @@ namespace DevExpress.XtraLayout
                 if (g != null) Place(g, at);
             }
         }
+        /// <summary>Adds a captioned item for the control below the root group's last item.</summary>
+        public BaseLayoutItem AddItem(string text, Control control)
+        {
+            if (root == null) root = new LayoutControlGroup();
+            int y = 0;
+            foreach (BaseLayoutItem it in root.Items) y = Math.Max(y, it.Location.Y + it.Size.Height);
+            LayoutControlItem item = new LayoutControlItem { Text = text, Control = control, Location = new Point(0, y),
+                Size = new Size(ClientSize.Width, control.Height), TextSize = TextRenderer.MeasureText(text ?? "", Font) };
+            Controls.Add(control);
+            root.Items.Add(item);
+            PerformLayout();
+            return item;
+        }
         public void BeginInit() { }
         public void EndInit() { PerformLayout(); }
     }
