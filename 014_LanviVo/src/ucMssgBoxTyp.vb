@@ -86,4 +86,5 @@ Public Enum ucMssgBoxTyp
     YesNo_Warning = Sicher
     ucInformation = Info
     ucCritical = Fehler
+    ASK_YES_NO = Sicher
 End Enum

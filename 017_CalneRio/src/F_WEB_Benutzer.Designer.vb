@@ -52,7 +52,7 @@ Partial Class F_WEB_Benutzer
         ucdLastActivity = New ObraBex.ucDate()
         ucdLastLogin = New ObraBex.ucDate()
         uchACL = New ObraBex.ucHelp()
-        uchMidetorUser = New ObraBex.ucHelp()
+        uchWfpUser = New ObraBex.ucHelp()
         uchAdr = New ObraBex.ucHelp()
         uccLOCKED = New ObraBex.ucCheckbox()
         uccAPPROVED = New ObraBex.ucCheckbox()
@@ -782,7 +782,7 @@ Partial Class F_WEB_Benutzer
         gcMain.Controls.Add(ucdLastActivity)
         gcMain.Controls.Add(ucdLastLogin)
         gcMain.Controls.Add(uchACL)
-        gcMain.Controls.Add(uchMidetorUser)
+        gcMain.Controls.Add(uchWfpUser)
         gcMain.Controls.Add(uchAdr)
         gcMain.Controls.Add(uccLOCKED)
         gcMain.Controls.Add(uccAPPROVED)
@@ -901,15 +901,15 @@ Partial Class F_WEB_Benutzer
         uchACL.valueDataTableSQL = Nothing
         uchACL.ValueModel = Nothing
         uchACL.ValueRequired = True
-        ' uchMidetorUser
-        uchMidetorUser.Location = New Point(10, 130)
-        uchMidetorUser.Margin = New Padding(0)
-        uchMidetorUser.Name = "uchMidetorUser"
-        uchMidetorUser.Size = New Size(340, 20)
-        uchMidetorUser.TabIndex = 6
-        uchMidetorUser.ValueCaption = "Benutzer$"
-        uchMidetorUser.valueDataTableSQL = Nothing
-        uchMidetorUser.ValueModel = Nothing
+        ' uchWfpUser
+        uchWfpUser.Location = New Point(10, 130)
+        uchWfpUser.Margin = New Padding(0)
+        uchWfpUser.Name = "uchWfpUser"
+        uchWfpUser.Size = New Size(340, 20)
+        uchWfpUser.TabIndex = 6
+        uchWfpUser.ValueCaption = "Benutzer$"
+        uchWfpUser.valueDataTableSQL = Nothing
+        uchWfpUser.ValueModel = Nothing
         ' uchAdr
         uchAdr.Location = New Point(10, 110)
         uchAdr.Margin = New Padding(0)
