@@ -197,4 +197,9 @@ Partial Public Class F_GMap
 
     End Function
 
+
+    ''' <summary>Keeps the user's choice to show the map tooltips (as the other map forms do; no piece held it).</summary>
+    Private Sub nf()
+        C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
+    End Sub
 End Class

@@ -32,6 +32,7 @@ namespace GMap.NET.MapProviders
         /// <summary>Key under which the provider is stored in settings (and its tile folder).</summary>
         public virtual string MapTag { get { return GetType().Name; } }
         public string UserAccount { get; set; }
+        public string Copyright { get; set; }
         public int MinZoom { get; set; }
         public int? MaxZoom { get; set; }
         /// <summary>Providers drawn on top of this one.</summary>
@@ -55,10 +56,12 @@ namespace GMap.NET.MapProviders
         public override string Name { get { return "None"; } }
     }
 
-    public class OpenStreetMapProvider : GMapProvider
+    public class OpenStreetMapProvider : GMapProvider, RoutingProvider
     {
         public static readonly OpenStreetMapProvider Instance = GetInstance<OpenStreetMapProvider>();
         public override string Name { get { return "OpenStreetMap"; } }
+        /// <summary>There is no routing service here (no network access): no route.</summary>
+        public MapRoute GetRoute(PointLatLng start, PointLatLng end, bool avoidHighways, bool walkingMode, int Zoom) { return null; }
     }
     public class OpenCycleMapProvider : GMapProvider
     {
