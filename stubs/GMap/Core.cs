@@ -95,7 +95,7 @@ namespace GMap.NET
 
     public enum AccessMode { ServerOnly, ServerAndCache, CacheOnly }
     public enum MouseWheelZoomType { MousePositionAndCenter, MousePositionWithoutCenter, ViewCenter }
-    public enum GeoCoderStatusCode { Unknow, Success, ZeroResults, OverQueryLimit, RequestDenied, InvalidRequest, ExceptionInCode }
+    public enum GeoCoderStatusCode { Unknow, Success, ZeroResults, OverQueryLimit, RequestDenied, InvalidRequest, ExceptionInCode, G_GEO_SUCCESS = Success }
 
     public delegate void PositionChanged(PointLatLng point);
     public delegate void MapZoomChanged();
@@ -132,6 +132,8 @@ namespace GMap.NET
         internal System.Drawing.Image Get(string key) { System.Drawing.Image i; lock (tiles) return tiles.TryGetValue(key, out i) ? i : null; }
         internal void Put(string key, System.Drawing.Image img) { lock (tiles) tiles[key] = img; }
         public void Clear() { lock (tiles) { foreach (var i in tiles.Values) if (i != null) i.Dispose(); tiles.Clear(); } }
+        /// <summary>Every tile here was read in this session, so any cutoff not before now drops them all; the count dropped.</summary>
+        public int DeleteOlderThan(DateTime date, Guid? type) { int n; lock (tiles) n = tiles.Count; if (date < DateTime.Now) return 0; Clear(); return n; }
     }
 
     public class GMaps
@@ -140,6 +142,8 @@ namespace GMap.NET
         GMaps() { Mode = AccessMode.ServerAndCache; MemoryCache = new MemoryCache(); }
         public AccessMode Mode { get; set; }
         public MemoryCache MemoryCache { get; private set; }
+        /// <summary>The tile cache (here the memory cache: the tile folder itself is read only).</summary>
+        public MemoryCache PrimaryCache { get { return MemoryCache; } }
 
         /// <summary>The local tile folder named by the environment variable GMAP_TILE_FOLDER; null when none is set.</summary>
         public static string TileFolder
@@ -174,5 +178,11 @@ namespace GMap.NET
                 }
             return null;
         }
+    }
+
+    /// <summary>A provider that can compute a route between two points.</summary>
+    public interface RoutingProvider
+    {
+        MapRoute GetRoute(PointLatLng start, PointLatLng end, bool avoidHighways, bool walkingMode, int Zoom);
     }
 }
