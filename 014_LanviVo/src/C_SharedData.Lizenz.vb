@@ -55,4 +55,14 @@ Partial Public Module C_SharedData
         End Get
     End Property
 
+    ''' <summary>
+    ''' Adds a custom menu group (CUSTOM_MENU with LIZENZ_ANZAHL) as a module with that many seats; its lock
+    ''' rows point at pId (the negated CUSTOM_MENU id). It counts only while the base licence (BASIS) is valid.
+    ''' </summary>
+    Public Sub LizenzAdd(ByVal pModule As String, ByVal pAnzahl As Object, ByVal pCap As String, ByVal pId As Integer)
+        If _LizenzTable Is Nothing OrElse LizenzRow(pModule) IsNot Nothing Then Exit Sub
+        Dim lKey As Object = If(Lizenz("BASIS") > 0, CObj(pModule), DBNull.Value)
+        _LizenzTable.Rows.Add(pModule, pCap, CInt(pAnzahl), lKey, pId)
+    End Sub
+
 End Module

@@ -14,7 +14,7 @@ Partial Public Class F_Main_Ribb
 
 #Region "EMAIL"
 
-    Private Sub bbiEmailAdd_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiEmailAdd_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEmailAdd.ItemClick
 
         Dim bolLockFehler As Boolean
         Dim strIDs As String = ""
@@ -65,7 +65,7 @@ Partial Public Class F_Main_Ribb
 
 #End Region
 
-    Private Sub bbiSerienAnderung_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiSerienAnderung_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSerienAnderung.ItemClick
 
         Dim strKey As String = tlSelNodeKey()
         ' HAB and every HAB_KOMBI_ node share the same batch change.
@@ -93,7 +93,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiIZ_WPV_Plan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiIZ_WPV_Plan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiIZ_WPV_Plan.ItemClick
 
         ' Care-contract commands check the fixed node WALDPFLEGEVERTRAGE, whichever tree node is
         ' selected.
@@ -106,7 +106,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiIZ_WPV_LNW_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiIZ_WPV_LNW_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiIZ_WPV_LNW.ItemClick
 
         If C_Rights.IsNodeReadOnly("WALDPFLEGEVERTRAGE") Then
             C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.ERR, "", "")
@@ -117,7 +117,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiWPVExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiWPVExport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiWPVExport.ItemClick
 
         If C_Rights.IsNodeReadOnly("WALDPFLEGEVERTRAGE") Then
             C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.ERR, "", "")
@@ -144,7 +144,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiWPVImport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiWPVImport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiWPVImport.ItemClick
 
         If C_Rights.IsNodeReadOnly("WALDPFLEGEVERTRAGE") Then
             C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.ERR, "", "")
@@ -296,11 +296,11 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiStorno_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiStorno_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiStorno.ItemClick
         Storno(False)
     End Sub
 
-    Private Sub bbiStornoNew_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiStornoNew_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiStornoNew.ItemClick
         Storno(True)
     End Sub
 

@@ -230,7 +230,7 @@ Partial Public Class F_Main_Ribb
         pmModelle.ShowPopup(Control.MousePosition)
     End Sub
 
-    Private Sub rpgKombiModel_CaptionButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs)
+    Private Sub rpgKombiModel_CaptionButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles rpgKombiModel.CaptionButtonClick
 
         pmModelle.ClearLinks()
         For i As Integer = 0 To bsiKombiModell.ItemLinks.Count - 1
@@ -388,7 +388,7 @@ Partial Public Class F_Main_Ribb
         c_mdiRun.RunF_IZ(tlSelNodeKey)
     End Sub
 
-    Private Sub bbiAdrJournal_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiAdrJournal_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAdrJournal.ItemClick
         Dim SelectedIDs As String = ""
         If gcLV.Visible Then
             ' Only the focused row is used, and only when it is a data row. Group rows and an
@@ -404,7 +404,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiWebBenutzer_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiWebBenutzer_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiWebBenutzer.ItemClick
         Dim EntityIDs As String = GetSelectedIDs()
         If EntityIDs = "" Then
             c_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.Pfeil)

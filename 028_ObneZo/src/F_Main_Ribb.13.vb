@@ -73,7 +73,7 @@ Partial Public Class F_Main_Ribb
 
 
 #Region "NB CI"
-    Private Sub bbiRechDefault_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiRechDefault_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiRechDefault.ItemClick
     End Sub
 
     Private Sub nbc_MouseDown(sender As Object, e As MouseEventArgs) Handles nbc.MouseDown

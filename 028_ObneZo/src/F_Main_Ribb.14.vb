@@ -447,7 +447,7 @@ Partial Public Class F_Main_Ribb
         ds.AcceptChanges()
     End Sub
 
-    Private Sub bbiAnruf_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiAnruf_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAnruf.ItemClick
         Dim strID As String = ""
         ' Negative handles are group or special rows with no data ID.
         If gvMain.FocusedRowHandle >= 0 Then
@@ -471,7 +471,7 @@ Partial Public Class F_Main_Ribb
     ''' Collects the distinct IDs of the selected data rows, comma-separated. Nothing is collected
     ''' when the grid is hidden.
     ''' </summary>
-    Private Sub bbiEmailErzeugen_ItemClick_1(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiEmailErzeugen_ItemClick_1(sender As Object, e As ItemClickEventArgs) Handles bbiEmailErzeugen.ItemClick
         Dim strKeylist As String = ""
         If gcLV.Visible = True Then
             For i As Integer = 0 To gvMain.SelectedRowsCount - 1

@@ -40,7 +40,7 @@ Partial Public Class F_Main_Ribb
 
 #End Region 'Fields
 
-  Private Sub bbiEinlesen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+  Private Sub bbiEinlesen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiEinlesen.ItemClick
     Dim oImportOK As Boolean
     Dim oValue As String = ""
 
@@ -97,7 +97,7 @@ Partial Public Class F_Main_Ribb
   End Sub
 
 
-  Private Sub bbiOffnen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+  Private Sub bbiOffnen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOffnen.ItemClick
     Dim oValue As String = ""
     Dim oFileName As String = ""
 

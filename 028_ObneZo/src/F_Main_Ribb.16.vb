@@ -35,7 +35,7 @@ Imports LanreTo
 Partial Public Class F_Main_Ribb
     Inherits RibbonForm
 
-    Private Sub riDateFrom_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub riDateFrom_EditValueChanged(sender As Object, e As EventArgs) Handles riDateFrom.EditValueChanged
         If tlSelNodeKey() = "MITARBEIT_UBERSICHT" Then
             If CType(sender, TextEdit).SelectedText <> "" Then
                 Dim selDate As DateTime = CType(sender, DateEdit).DateTime
@@ -65,7 +65,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub riDateTo_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub riDateTo_EditValueChanged(sender As Object, e As EventArgs) Handles riDateTo.EditValueChanged
         If tlSelNodeKey() = "MITARBEIT_UBERSICHT" AndAlso CType(sender, TextEdit).SelectedText <> "" Then
             Dim selDate As DateTime = CType(sender, DateEdit).DateTime
             ' The end date is snapped to the last day of the month, so a date in February 2024
@@ -80,7 +80,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub btsiLohnAbschliessen_CheckedChanged(sender As Object, e As ItemClickEventArgs)
+    Private Sub btsiLohnAbschliessen_CheckedChanged(sender As Object, e As ItemClickEventArgs) Handles btsiLohnAbschliessen.CheckedChanged
         If btsiLohnAbschliessen.Checked Then
             btsiLohnAbschliessen.Caption = CStr(ColString("1739"))
         Else
@@ -95,7 +95,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiAktualisieren_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiAktualisieren_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAktualisieren.ItemClick
         ' Auto refresh is paused while the list is rebuilt by hand and restarted at the end.
         cl_refreshManager?.Stop()
         Select Case tlSelNodeKey()
@@ -183,7 +183,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiExportAdressCsv_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiExportAdressCsv_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiExportAdrKaufer.ItemClick, bbiExportAdrVerkaufer.ItemClick, bbiExportAdrUnternehmer.ItemClick, bbiExportAdrRucker.ItemClick
         Dim exportPath As String = ""
         exportPath = PathEnviroVariables(C_Optionen.GetText("ADR_EXPORT_CSV"))
         ' The export stops with a message when the configured path is empty or does not exist.

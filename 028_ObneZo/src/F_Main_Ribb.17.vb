@@ -339,7 +339,7 @@ Partial Public Class F_Main_Ribb
     ''' <summary>
     ''' Every node type here runs the import over all rows without a model picker.
     ''' </summary>
-    Private Sub bbiEinlesenAll_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiEinlesenAll_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiEinlesenAll.ItemClick
         Select Case tlSelNodeKey()
             Case "IMPELDAT"
             Case "IMPORTFHP"
@@ -358,7 +358,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub bbiSerienbeleg_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiSerienbeleg_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSerienbeleg.ItemClick
         Dim clTree As New C_Main_TreeView
         Dim nodAdr = clTree.tvNode_AdrKategoryType(tlSelNodeKey())
         ' The list is reloaded with the selected IDs only when RunSerienBeleg reports success.
@@ -378,7 +378,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub BbiHDSMove_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BbiHDSMove_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiHDSMove.ItemClick
         'Abfrage der benötigten Rechte
         If C_Rights.IsNodeReadOnly(tlSelNodeKey()) Then
             LanviVo.C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.ucMssgBoxOK, "", "")
@@ -414,7 +414,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiHDSCopy_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiHDSCopy_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiHDSCopy.ItemClick
         Dim strKeyLeft As String = tlSelNodeKey()
 
         'Abfrage der benötigten Rechte

@@ -11,7 +11,7 @@ Imports CalneRio
 Partial Public Class F_Main_Ribb
     Inherits RibbonForm
 
-    Private Sub bbiHDSDel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiHDSDel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiHDSDel.ItemClick
         ' The rights check comes before the selection is read, so a read-only node is refused even
         ' when nothing is selected.
         If C_Rights.IsNodeReadOnly(tlSelNodeKey) Then
@@ -49,7 +49,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiSelSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiSelSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSelSerienAnder.ItemClick
         Dim selIDs As String = ""
         Dim isOpen As Boolean = False
 
@@ -128,7 +128,7 @@ Partial Public Class F_Main_Ribb
         End Select
     End Sub
 
-    Private Sub bbiSelHabSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiSelHabSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSelHabSerienAnder.ItemClick
         Dim selIDs As String = ""
 
         ' The rights check applies only to HAB and HAB_KOMBI_ nodes. On any other node the IDs are
@@ -163,7 +163,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiTransportAuftrag_Assitent_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiTransportAuftrag_Assitent_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTAAssistantAusWB.ItemClick, bbiTAAssistantAusRech.ItemClick
         Dim fBririvoTAass As New F_BRIRIVO_TA_Assistant
         ' The Tag of the clicked button selects the assistant's mode and must not be Nothing. A
         ' read-only node does not block the call; the flag is passed on instead.
@@ -178,7 +178,7 @@ Partial Public Class F_Main_Ribb
         c_mdiRun.RunF_BRIRIVO_TA_PlanWerk(C_Rights.IsNodeReadOnly(tlSelNodeKey))
     End Sub
 
-    Private Sub BbiTAAssistantAusBM_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BbiTAAssistantAusBM_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTAAssistantAusBM.ItemClick
         Dim fBririvoTAass As New F_BRIRIVO_TA_Assistant
         If fBririvoTAass.Run("BM", C_Rights.IsNodeReadOnly(tlSelNodeKey), CType(e.Item, DevExpress.XtraBars.BarButtonItem).Caption) Then
             RefreshListView()
@@ -186,7 +186,7 @@ Partial Public Class F_Main_Ribb
         fBririvoTAass.Dispose()
     End Sub
 
-    Private Sub BbiTAAssistantAusDC_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BbiTAAssistantAusDC_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTAAssistantAusDC.ItemClick
         Dim fBririvoTAass As New F_BRIRIVO_TA_Assistant
         If fBririvoTAass.Run("DC", C_Rights.IsNodeReadOnly(tlSelNodeKey), CType(e.Item, DevExpress.XtraBars.BarButtonItem).Caption) Then
             RefreshListView()
@@ -194,7 +194,7 @@ Partial Public Class F_Main_Ribb
         fBririvoTAass.Dispose()
     End Sub
 
-    Private Sub bbiTransportAuftrag_Plan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiTransportAuftrag_Plan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTAPlanAusWB.ItemClick, bbiTAPlanAusRech.ItemClick
         Dim fBririvoTAplan As New F_BRIRIVO_TA_Plan
         If fBririvoTAplan.Run(CType(e.Item, DevExpress.XtraBars.BarButtonItem).Tag.ToString, C_Rights.IsNodeReadOnly(tlSelNodeKey), CType(e.Item, DevExpress.XtraBars.BarButtonItem).Caption) Then
             RefreshListView()
@@ -202,7 +202,7 @@ Partial Public Class F_Main_Ribb
         fBririvoTAplan.Dispose()
     End Sub
 
-    Private Sub bbiLogistikSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLogistikSerienAnder_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLogistikSerienAnder.ItemClick
         Dim selIDs As String = ""
         If C_Rights.IsNodeReadOnly(tlSelNodeKey) Then
             C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -239,7 +239,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiLfsAbgleich_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLfsAbgleich_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLfsAbgleich.ItemClick
         c_mdiRun.RunF_BRIRIVO_Abgleich()
     End Sub
 
@@ -250,7 +250,7 @@ Partial Public Class F_Main_Ribb
     Private Sub bbiCIMAbgleichLfs_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCIMAbgleichLfs.ItemClick
         c_mdiRun.RunF_CIM_AbgleichLfs()
     End Sub
-    Private Sub bbiLfsGroupAdd_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLfsGroupAdd_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLfsGroupAdd.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -271,7 +271,7 @@ Partial Public Class F_Main_Ribb
         End Select
     End Sub
 
-    Private Sub bbiLfsGroupDel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLfsGroupDel_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLfsGroupDel.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -313,7 +313,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiLfsSubTransport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLfsSubTransport_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLfsSubTransport.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -327,7 +327,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiLogistikFreigaben_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLogistikFreigaben_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLogistikFreigaben.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -348,7 +348,7 @@ Partial Public Class F_Main_Ribb
                 End If
         End Select
     End Sub
-    Private Sub bbiLogistikAcl_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLogistikAcl_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLogistikAcl.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
@@ -466,7 +466,7 @@ Partial Public Class F_Main_Ribb
 
     End Sub
 
-    Private Sub BbiLogistikAbgeschlossen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BbiLogistikAbgeschlossen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLogistikAbgeschlossen.ItemClick
         Dim selIDs As String = GetSelectedIDs()
         If selIDs = "" Then
             C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)

@@ -18,7 +18,7 @@ Partial Public Class F_Main_Ribb
     '/// <remarks>
     '/// 8.1.2021 erstellt
     '/// </remarks>
-    Private Sub bbiLogistikEmail_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiLogistikEmail_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiLogistikEmail.ItemClick
 
         Dim tmpIDs As String = GetSelectedIDs()
 
@@ -60,7 +60,7 @@ Partial Public Class F_Main_Ribb
     End Sub
 #End Region
 
-    Private Sub bbiCocpitDocumnts_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiCocpitDocumnts_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiCocpitDocumnts.ItemClick
 
         If tlSelNodeKey() = "COCKPIT" Then
 
@@ -73,7 +73,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub xtcMain_SelectedPageChanging(sender As Object, e As TabPageChangingEventArgs)
+    Private Sub xtcMain_SelectedPageChanging(sender As Object, e As TabPageChangingEventArgs) Handles xtcMain.SelectedPageChanging
 
         ' Leaving the user-control page disposes a cockpit control and empties the page, so the
         ' next visit builds it again. Controls of any other type are only removed, not disposed.
@@ -117,7 +117,7 @@ Partial Public Class F_Main_Ribb
     '/// <remarks>
     '/// 8.2.2023 erstellt
     '/// </remarks>
-    Private Sub BbiPreviewSpalten_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BbiPreviewSpalten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiPreviewSpalten.ItemClick
 
         Dim tmpArrayList As New ArrayList
 
@@ -171,7 +171,7 @@ Partial Public Class F_Main_Ribb
             bbiPreviewSpalten.ButtonStyle = BarButtonStyle.Check
         End If
     End Sub
-    Private Sub BbiPreviewEdit_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub BbiPreviewEdit_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiPreviewEdit.ItemClick
 
         Dim tmpMyList As MyList = CType(bbiPreviewSpalten.Tag, MyList)
 
@@ -208,7 +208,7 @@ Partial Public Class F_Main_Ribb
     '/// <remarks>
     '/// 11.8.2020 erstellt
     '/// </remarks>
-    Private Sub bbiListeVerschieben_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiListeVerschieben_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiListeVerschieben.ItemClick
 
         If C_Rights.IsNodeReadOnly(tlSelNodeKey()) = True Then
             C_MssgBox.Meldung("FE-G1-25")
@@ -316,7 +316,7 @@ Partial Public Class F_Main_Ribb
         End If
     End Sub
 
-    Private Sub bbiStehverschieben_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub bbiStehverschieben_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiStehverschieben.ItemClick
 
         If C_Rights.IsNodeReadOnly(tlSelNodeKey()) = True Then
             C_MssgBox.Meldung("FE-G1-25")

@@ -22,7 +22,7 @@ Partial Public Class F_Main_Ribb
     ''' IDs in the session temp table #AUTOMAT_ABRECH and runs the automatic settlement form in
     ''' "DRUCK" mode.
     ''' </summary>
-    Private Sub bbiSeriendruck_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiSeriendruck_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSeriendruck.ItemClick
         Dim FormHasChanged As Boolean = False
 
         Dim lcIDs As String = GetSelectedIDs()
