@@ -70,7 +70,9 @@ Public Enum ucMssgBoxTyp
     MsgboxYesNo = Sicher
     [ReadOnly] = Info
     ''' <summary>
-    ''' Names 028_ObneZo passes: a yes/no question.
+    ''' Names 028_ObneZo passes: a yes/no question, error and info boxes.
     ''' </summary>
     Warning_YesNo = Sicher
+    IDS_Critical = Fehler
+    IDS_Information = Info
 End Enum

@@ -2,7 +2,7 @@ Imports DevExpress.XtraTreeList.Nodes
 Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraTreeList
 Imports Microsoft.Data.SqlClient
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports LanviVo
 Imports LanviVo.C_SharedData
 Imports DorlaVex.C_Data

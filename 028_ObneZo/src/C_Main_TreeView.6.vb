@@ -1,5 +1,5 @@
-Imports ObneZo.LanviVo, ObneZo.CalbeTra, ObneZo.LanreTo, ObneZo.CalneRio
-Imports ObneZo.WfpNGrep
+Imports LanviVo, CalbeTra, LanreTo, CalneRio
+Imports CylaRa
 Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraReports.UI
 Imports DevExpress.XtraReports.Parameters

@@ -24,3 +24,63 @@ Public Class ObneZoTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The main window's jobs on a fresh stand-in database (made from db/) in a temp folder.
+''' </summary>
+Public Class ObneZoMainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezo-main-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True"
+
+    Public Sub New()
+        Directory.CreateDirectory(_dir)
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
+            d = d.Parent
+        End While
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Path.Combine(d.FullName, "db"))
+        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
+            c.Open()
+        End Using
+        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr)
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        DorlaVex.C_Data.CloseConnection()
+        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
+        Directory.Delete(_dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub AddressExchange_ExportsToTheFolder_AndTheImportUpdatesTheAddress()
+        Dim exchange As String = Path.Combine(_dir, "exchange")
+        Dim strOut As String = ""
+        ' No exchange folder set: nothing is exported.
+        Assert.False(Global.ObneZo.C_Imp_Exp.SyncADR_Export("1", strOut))
+
+        Directory.CreateDirectory(exchange)
+        LanviVo.C_Optionen.SetText("PFAD_ADR_EXP_IMP", exchange)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'MUSTER', N'Muster', N'Freiburg')")
+        Assert.True(Global.ObneZo.C_Imp_Exp.SyncADR_Export("1", strOut))
+        Assert.Equal(Path.Combine(exchange, "Export"), Path.GetDirectoryName(strOut))
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), LanviVo.C_Optionen.GetText("LAST_ADR_EXPORT"))
+
+        ' The other installation's file comes back: the address with that ID is updated.
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ADR SET ORT = N'Basel' WHERE ID = 1")
+        Directory.CreateDirectory(Path.Combine(exchange, "Import"))
+        File.Copy(strOut, Path.Combine(exchange, "Import", Path.GetFileName(strOut)))
+        Dim strList As String = ""
+        Assert.True(Global.ObneZo.C_Imp_Exp.SyncADR_Import(Nothing, strList, ""))
+        Assert.Equal("1", strList)
+        Assert.Equal("Freiburg", DorlaVex.C_Data.Table("SELECT ORT FROM ADR WHERE ID = 1").Rows(0)(0).ToString)
+        Assert.True(File.Exists(Path.Combine(exchange, "Import", "Done", Path.GetFileName(strOut))))
+    End Sub
+
+End Class
