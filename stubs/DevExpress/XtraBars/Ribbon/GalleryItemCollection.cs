@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.GalleryItemCollection.
+using System.Collections.ObjectModel;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class GalleryItemCollection : Collection<GalleryItem>
+    {
+        public void AddRange(GalleryItem[] items) { foreach (var i in items) Add(i); }
+    }
+}

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.GalleryItemGroupCollection.
+using System.Collections.ObjectModel;
+
+namespace DevExpress.XtraBars.Ribbon
+{
+    public class GalleryItemGroupCollection : Collection<GalleryItemGroup>
+    {
+        public void AddRange(GalleryItemGroup[] groups) { foreach (var g in groups) Add(g); }
+    }
+}
