@@ -12,6 +12,5 @@ namespace DevExpress.XtraBars.Ribbon
         public int MinimumColumnCount { get; set; }
         public Size ImageSize { get; set; }
         public Gallery.ItemCheckMode ItemCheckMode { get; set; }
-        public DevExpress.Utils.Drawing.ImageLayoutMode ItemImageLayout { get; set; }
     }
 }
