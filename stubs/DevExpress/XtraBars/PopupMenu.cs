@@ -19,8 +19,11 @@ namespace DevExpress.XtraBars
         public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
         public string Name { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
+        /// <summary>Raised before the menu shows.</summary>
+        public event EventHandler Popup;
         public void ShowPopup(Point screenPos)
         {
+            Popup?.Invoke(this, EventArgs.Empty);
             var strip = new ContextMenuStrip();
             foreach (var link in LinksPersistInfo)
             {

@@ -171,11 +171,18 @@ namespace DevExpress.XtraGrid
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
+            if (View != null && !e.Handled) View.RaiseKeyDown(e);
             if (e.Handled) return;
             base.OnKeyDown(e);
             if (View == null) return;
             if (e.KeyCode == Keys.Down) View.MoveBy(1);
             else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
+        }
+
+        protected override void OnClick(EventArgs e)
+        {
+            base.OnClick(e);
+            if (mainView != null) mainView.RaiseClick(e);
         }
 
         protected override void OnDoubleClick(EventArgs e)

@@ -24,8 +24,14 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseMouseUp(System.Windows.Forms.MouseEventArgs e) { MouseUp?.Invoke(this, e); }
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
+        public event System.Windows.Forms.KeyEventHandler KeyDown;
+        protected internal void RaiseKeyDown(System.Windows.Forms.KeyEventArgs e) { KeyDown?.Invoke(this, e); }
+        public event EventHandler Click;
+        protected internal void RaiseClick(EventArgs e) { Click?.Invoke(this, e); }
+        /// <summary>Raised when the grid's data source (or the view's grid) changes.</summary>
+        public event EventHandler DataSourceChanged;
         /// <summary>Called by the grid when its data source or view changes.</summary>
-        protected internal virtual void OnDataSourceChanged() { }
+        protected internal virtual void OnDataSourceChanged() { DataSourceChanged?.Invoke(this, EventArgs.Empty); }
         public bool Focus() { return GridControl != null && GridControl.Focus(); }
 
         public void BeginInit() { BeginUpdate(); }

@@ -33,7 +33,10 @@ namespace DevExpress.XtraGrid.Views.Base
             else column.SetVisibleIndexCore(-1);
             for (int i = 0; i < list.Count; i++) list[i].SetVisibleIndexCore(i);
             LayoutChanged();
+            ColumnPositionChanged?.Invoke(column, EventArgs.Empty);
         }
+        /// <summary>Raised (by the column) when a column is moved, shown or hidden.</summary>
+        public event EventHandler ColumnPositionChanged;
 
         /// <summary>Makes a visible column for every field of the DataSource.</summary>
         public void PopulateColumns() { PopulateColumns(GridControl == null ? null : GridControl.DataSource); }

@@ -80,6 +80,14 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event RowStyleEventHandler RowStyle;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
+        public event CalcPreviewTextEventHandler CalcPreviewText;
+        /// <summary>The preview text of a row: the PreviewFieldName value, as CalcPreviewText changes it.</summary>
+        public string GetRowPreviewDisplayText(int rowHandle)
+        {
+            var e = new CalcPreviewTextEventArgs(rowHandle, PreviewFieldName == "" ? "" : Convert.ToString(GetRowCellValue(rowHandle, PreviewFieldName)));
+            CalcPreviewText?.Invoke(this, e);
+            return e.PreviewText;
+        }
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
         internal GridViewMenu RaiseColumnMenu(GridColumn column)
