@@ -75,4 +75,5 @@ Public Enum ucMssgBoxTyp
     Warning_YesNo = Sicher
     IDS_Critical = Fehler
     IDS_Information = Info
+    ucMbJN = Sicher
 End Enum

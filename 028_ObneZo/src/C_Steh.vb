@@ -64,7 +64,7 @@ Public Class C_Steh
     Public Shared Function Delete(ByVal SelID As String) As Boolean
         SelID = Text.RegularExpressions.Regex.Replace(SelID, "[^0-9,]", "")
         If SelID.Trim(","c) = "" Then Return False
-        If C_MssgBox.Meldung("SI-GL-02", ucMssgBoxTyp.ucMbJN, "", "") <> MsgBoxResult.Yes Then Return False
+        If C_MssgBox.Meldung("SI-GL-01", ucMssgBoxTyp.JaNein, "", "") <> MsgBoxResult.Yes Then Return False
         C_Data.ExecuteSQL("DELETE FROM STEH_PROTOKOLL WHERE ID_STEH_PROTOKOLL_KOPF IN (" & SelID.Trim(","c) & ")")
         C_Data.ExecuteSQL("DELETE FROM STEH_PROTOKOLL_KOPF WHERE ID IN (" & SelID.Trim(","c) & ")")
         Return True
