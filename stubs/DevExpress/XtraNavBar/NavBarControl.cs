@@ -22,10 +22,16 @@ namespace DevExpress.XtraNavBar
             get { return activeGroup; }
             set
             {
+                bool changed = activeGroup != value;
                 activeGroup = value;
                 if (value != null && value.ControlContainer != null) value.ControlContainer.Dock = DockStyle.Fill;
+                if (changed && value != null) GroupExpanded?.Invoke(this, new NavBarGroupEventArgs(value));
             }
         }
+        /// <summary>Raised when a group opens (becomes the active group).</summary>
+        public event EventHandler<NavBarGroupEventArgs> GroupExpanded;
+        /// <summary>Raised when a link is pressed (links are not drawn by the stand-in).</summary>
+        public event EventHandler<NavBarLinkEventArgs> LinkPressed;
         public void BeginInit() { }
         public void EndInit() { ActiveGroup = activeGroup; }
     }

@@ -125,14 +125,22 @@ namespace DevExpress.XtraTreeList
             {
                 if (value == focusedNode) return;
                 var old = focusedNode;
+                var before = new BeforeFocusNodeEventArgs(old, value);
+                BeforeFocusNode?.Invoke(this, before);
+                if (!before.CanFocus) return;
                 focusedNode = value;
                 syncing = true;
                 try { SelectedNode = value?.View; }
                 finally { syncing = false; }
                 if (value != null && !Selection.Contains(value)) Selection.Set(value);
                 FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, value));
+                AfterFocusNode?.Invoke(this, new NodeEventArgs(value));
             }
         }
+        /// <summary>Raised before the focus moves to another node; CanFocus False keeps it where it is.</summary>
+        public event EventHandler<BeforeFocusNodeEventArgs> BeforeFocusNode;
+        /// <summary>Raised after the focus moved to another node.</summary>
+        public event EventHandler<NodeEventArgs> AfterFocusNode;
         public TreeListColumn FocusedColumn { get; set; }
 
         public void MoveFirst() { FocusedNode = Nodes.FirstNode; }

@@ -28,6 +28,10 @@ namespace DevExpress.XtraBars.Alerter
         public event EventHandler<AlertFormEventArgs> BeforeFormShow;
         public event EventHandler<AlertClickEventArgs> AlertClick;
         public event EventHandler<AlertHtmlElementMouseEventArgs> HtmlElementMouseClick;
+        /// <summary>Raised when a button of an alert window is clicked (the plain alert window has none).</summary>
+        public event EventHandler<AlertButtonClickEventArgs> ButtonClick;
+        /// <summary>Raised when an alert window closes.</summary>
+        public event EventHandler<AlertFormClosingEventArgs> FormClosing;
 
         public void Show(Form owner, string caption, string text) { Show(owner, new AlertInfo(caption, text)); }
 
@@ -42,6 +46,7 @@ namespace DevExpress.XtraBars.Alerter
             form.Location = new Point(right ? area.Right - form.Width : area.Left, top ? area.Top + stack : area.Bottom - form.Height - stack);
             AlertFormList.Add(form);
             if (form is AlertHtmlPopup popup) HtmlPopupList.Add(popup);
+            form.FormClosing += (s, e) => FormClosing?.Invoke(this, new AlertFormClosingEventArgs(form));
             form.FormClosed += (s, e) => { AlertFormList.Remove(form); if (form is AlertHtmlPopup p) HtmlPopupList.Remove(p); };
             form.Click += (s, e) => OnClick(form);
             foreach (Control c in form.Controls) c.Click += (s, e) => OnClick(form);
