@@ -77,7 +77,7 @@ Public Enum ucMssgBoxTyp
     MsgboxYesNo = Sicher
     [ReadOnly] = Info
     ''' <summary>
-    ''' Names 028_ObneZo passes: a yes/no question.
+    ''' Names 028_ObneZo passes: a yes/no question, error and info boxes.
     ''' </summary>
     Warning_YesNo = Sicher
     OK_Only = Info
@@ -92,4 +92,7 @@ Public Enum ucMssgBoxTyp
     ucInformation = Info
     ucCritical = Fehler
     ASK_YES_NO = Sicher
+    IDS_Critical = Fehler
+    IDS_Information = Info
+    ucMbJN = Sicher
 End Enum
