@@ -46,6 +46,7 @@ namespace DevExpress.XtraBars.Ribbon
         public bool Minimized { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
+        public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
         public void BeginInit() { }
         public void EndInit() { }

@@ -12,6 +12,7 @@ namespace DevExpress.XtraEditors.Controls
         public object Value { get; set; }
         public string Description { get; set; }
         public CheckState CheckState { get; set; }
+        public bool Enabled { get; set; } = true;
         public override string ToString() { return Description ?? (Value == null ? "" : Value.ToString()); }
     }
 }

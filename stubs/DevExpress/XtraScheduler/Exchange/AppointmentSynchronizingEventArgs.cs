@@ -1,0 +1,12 @@
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentSynchronizingEventArgs.
+using System;
+
+namespace DevExpress.XtraScheduler.Exchange
+{
+    public class AppointmentSynchronizingEventArgs : ExchangeAppointmentEventArgs
+    {
+        public AppointmentSynchronizingEventArgs(Appointment apt, SynchronizeOperation operation) : base(apt) { Operation = operation; }
+        public SynchronizeOperation Operation { get; set; }
+        public bool Cancel { get; set; }
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.ReminderBaseEventArgs.
+using System;
+
+namespace DevExpress.XtraScheduler
+{
+    public class ReminderBaseEventArgs : EventArgs { }
+}

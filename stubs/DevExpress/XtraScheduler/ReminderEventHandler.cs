@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.ReminderEventHandler.
+using System;
+
+namespace DevExpress.XtraScheduler
+{
+    public delegate void ReminderEventHandler(object sender, ReminderBaseEventArgs e);
+}
