@@ -92,4 +92,8 @@ Public Enum ucMssgBoxTyp
     ucInformation = Info
     ucCritical = Fehler
     ASK_YES_NO = Sicher
+    Fragen = Sicher
+    MB_YesNo = Sicher
+    MB_ExclamationCritical = Fehler
+    Stop1 = Fehler
 End Enum

@@ -3,7 +3,7 @@ Imports DevExpress.XtraScheduler.UI
 Imports DevExpress.XtraScheduler
 Imports LanviVo
 Imports LanviVo.C_SharedData
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Public Class F_SchedulerNote
     Public strID_ACL As String

@@ -15,5 +15,11 @@ namespace Microsoft.Data.SqlClient
         public new SqlCommand InsertCommand { get => (SqlCommand)base.InsertCommand; set => base.InsertCommand = value; }
         public new SqlCommand UpdateCommand { get => (SqlCommand)base.UpdateCommand; set => base.UpdateCommand = value; }
         public new SqlCommand DeleteCommand { get => (SqlCommand)base.DeleteCommand; set => base.DeleteCommand = value; }
+
+        /// <summary>Raised after each row of an Update.</summary>
+        public event SqlRowUpdatedEventHandler RowUpdated;
+        protected override RowUpdatedEventArgs CreateRowUpdatedEvent(DataRow dataRow, IDbCommand command, StatementType statementType, DataTableMapping tableMapping)
+            => new SqlRowUpdatedEventArgs(dataRow, command, statementType, tableMapping);
+        protected override void OnRowUpdated(RowUpdatedEventArgs value) { RowUpdated?.Invoke(this, (SqlRowUpdatedEventArgs)value); }
     }
 }

@@ -18,6 +18,7 @@ namespace DevExpress.XtraEditors
         public RepositoryItemCheckedComboBoxEdit Properties { get; private set; }
 
         /// <summary>The values of the checked items.</summary>
+        public object MenuManager { get; set; }
         public object EditValue { get { return Properties.Items.Where(i => i.CheckState == CheckState.Checked).Select(i => i.Value).ToList(); } set { SetEditValue(value); } }
 
         /// <summary>Checks the items whose value is in the given list (or equals the given value), unchecks the rest.</summary>

@@ -47,6 +47,14 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
         public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
+        RibbonPage selectedPage;
+        public event RibbonPageChangingEventHandler SelectedPageChanging;
+        /// <summary>The page shown (the first page until one is chosen); SelectedPageChanging can refuse a change.</summary>
+        public RibbonPage SelectedPage
+        {
+            get { return selectedPage ?? (Pages.Count > 0 ? Pages[0] : null); }
+            set { var e = new RibbonPageChangingEventArgs(value); SelectedPageChanging?.Invoke(this, e); if (!e.Cancel) selectedPage = value; }
+        }
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
         public void BeginInit() { }
         public void EndInit() { }

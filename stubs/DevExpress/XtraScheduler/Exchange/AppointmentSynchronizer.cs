@@ -13,6 +13,9 @@ namespace DevExpress.XtraScheduler.Exchange
         public event AppointmentSynchronizedEventHandler AppointmentSynchronized;
         public event ExchangeExceptionEventHandler OnException;
         public abstract int SourceObjectCount { get; }
+        /// <summary>Stops the pass after the current item.</summary>
+        public void Terminate() { Terminated = true; }
+        protected bool Terminated { get; private set; }
         public abstract void Synchronize();
         protected void RaiseSynchronizing(AppointmentSynchronizingEventArgs e) { AppointmentSynchronizing?.Invoke(this, e); }
         protected void RaiseSynchronized(AppointmentSynchronizedEventArgs e) { AppointmentSynchronized?.Invoke(this, e); }

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentImportedEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentImportedEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentImportedEventArgs : ExchangeAppointmentEventArgs { public AppointmentImportedEventArgs(Appointment apt) : base(apt) { } }
 }

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentExportingEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentExportingEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentExportingEventArgs : ExchangeAppointmentEventArgs
     {

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.ExchangeAppointmentEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.ExchangeAppointmentEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class ExchangeAppointmentEventArgs : AppointmentEventArgs
     {

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.ExchangeExceptionEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.ExchangeExceptionEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class ExchangeExceptionEventArgs : EventArgs
     {

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentImportingEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentImportingEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentImportingEventArgs : ExchangeAppointmentEventArgs
     {

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentSynchronizingEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentSynchronizingEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentSynchronizingEventArgs : ExchangeAppointmentEventArgs
     {

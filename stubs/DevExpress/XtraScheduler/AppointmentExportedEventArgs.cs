@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentExportedEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentExportedEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentExportedEventArgs : ExchangeAppointmentEventArgs { public AppointmentExportedEventArgs(Appointment apt) : base(apt) { } }
 }

@@ -1,7 +1,7 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentSynchronizedEventArgs.
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.AppointmentSynchronizedEventArgs.
 using System;
 
-namespace DevExpress.XtraScheduler.Exchange
+namespace DevExpress.XtraScheduler
 {
     public class AppointmentSynchronizedEventArgs : ExchangeAppointmentEventArgs { public AppointmentSynchronizedEventArgs(Appointment apt) : base(apt) { } }
 }

@@ -1,7 +1,0 @@
-// Stand-in for the DevExpress library: DevExpress.XtraScheduler.Exchange.AppointmentExportedEventHandler.
-using System;
-
-namespace DevExpress.XtraScheduler.Exchange
-{
-    public delegate void AppointmentExportedEventHandler(object sender, AppointmentExportedEventArgs e);
-}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.ExchangeExceptionEventHandler.
+using System;
+
+namespace DevExpress.XtraScheduler
+{
+    public delegate void ExchangeExceptionEventHandler(object sender, ExchangeExceptionEventArgs e);
+}

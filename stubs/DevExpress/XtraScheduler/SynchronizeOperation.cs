@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraScheduler.SynchronizeOperation.
+using System;
+
+namespace DevExpress.XtraScheduler
+{
+    public enum SynchronizeOperation { Insert, Update, Delete }
+}
