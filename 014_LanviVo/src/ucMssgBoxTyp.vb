@@ -95,4 +95,8 @@ Public Enum ucMssgBoxTyp
     IDS_Critical = Fehler
     IDS_Information = Info
     ucMbJN = Sicher
+    Fragen = Sicher
+    MB_YesNo = Sicher
+    MB_ExclamationCritical = Fehler
+    Stop1 = Fehler
 End Enum
