@@ -92,4 +92,12 @@ Public Enum ucMssgBoxTyp
     ucInformation = Info
     ucCritical = Fehler
     ASK_YES_NO = Sicher
+    ''' <summary>
+    ''' Names the goods catalogue and history forms pass.
+    ''' </summary>
+    OKCancelDialog = Fehler
+    ucMssgBoxInformation = Info
+    ucMssgBoxExclamation = Fehler
+    ucMssgBoxYesNo = Sicher
+    WfpError = Fehler
 End Enum

@@ -9,6 +9,7 @@ Imports ObraBex
 Imports GalleZa
 Imports ZenroRa
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
 Imports GalleZa.C_Geo

@@ -1,5 +1,6 @@
 Imports System.Windows.Forms
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports LanviVo.C_Position
 Partial Public Class F_History
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -216,7 +216,7 @@ Partial Public Class F_History
         End If
 
         If IO.Directory.Exists(strTempPath) = False Then
-            Meldung("FE-GL-47{" & strTempPath & "}", ucMssgBoxTyp.WfpError, "", "")
+            Meldung("FE-GL-47{" & strTempPath & "}", LanviVo.ucMssgBoxTyp.WfpError, "", "")
             Exit Sub
         End If
 

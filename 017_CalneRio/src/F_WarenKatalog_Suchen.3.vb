@@ -38,6 +38,13 @@ Partial Public Class F_WarenKatalog_Suchen
         AddHandler viewModel.ClearFilters, AddressOf Me.ClerGridFilter
     End Sub
 
+    ''' <summary>
+    ''' A double click on a data row returns the data; single clicks only select.
+    ''' </summary>
+    Private Function mvvmContext_CanReturnData(e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) As Boolean
+        Return e.Clicks = 2 AndAlso e.RowHandle >= 0
+    End Function
+
     Private Sub SetSelection(ByVal gv As DevExpress.XtraGrid.Views.Base.ColumnView, ByVal selItems As IList(Of WarenKatalogItemSuchen))
         ' BeginSelection/EndSelection batch the changes so SelectionChanged fires once, not once
         ' per row. Otherwise each SelectRow would push a partial selection back into

@@ -55,7 +55,7 @@ Partial Public Class F_Warenkatalog
             ' A new record is created first to obtain its ID. All fields are then written by the
             ' same update that existing records use.
             If IdWarenKatalog = 0 Then
-                Dim paramsINS As SqlClient.SqlParameter() =
+                Dim paramsINS As Microsoft.Data.SqlClient.SqlParameter() =
                     {C_Data.ParBindInt32("ID_ACL", C_SharedData.ID_ACL),
                     C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User),
                     C_Data.ParBindInt32("ID_USERS_AND", C_SharedData.ID_User),

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports DevExpress.Skins
 Imports DevExpress.LookAndFeel
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports MidetorNGgen
 Imports JaldeRio
 

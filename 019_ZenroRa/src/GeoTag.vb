@@ -144,7 +144,7 @@ Public Class GeoTagPOI : Inherits GeoTag
     ''' <summary>
     ''' The icon defaults come from the field initializers, not from this constructor.
     ''' </summary>
-    Public Sub New(ByVal typGeo As String, ByVal ID_Table_GEO As String, ByVal ID_TABLE As String, ByVal ID_GEO_POSITION As String)
+    Public Sub New(ByVal typGeo As String, Optional ByVal ID_Table_GEO As String = "", Optional ByVal ID_TABLE As String = "", Optional ByVal ID_GEO_POSITION As String = "")
         MyBase.New(typGeo, ID_Table_GEO, ID_TABLE, ID_GEO_POSITION)
     End Sub
 End Class

@@ -72,6 +72,7 @@ Namespace CommExtensions
             Return String.Format("CONVERT(datetime, '{0}.{1}.{2}', 104)", _
              dateField.Day, dateField.Month, dateField.Year)
         End Function
+        <Extension()>
         Public Function ToSQL_FK(intField As Integer) As String
             ' Comparing an Integer to Nothing tests for zero, so an id of 0 becomes NULL rather
             ' than pointing at a missing row.
@@ -81,6 +82,7 @@ Namespace CommExtensions
                 Return Convert.ToString(intField.ToString)
             End If
         End Function
+        <Extension()>
         Public Function ToSQL_FK(intField As Integer?) As String
             If intField Is Nothing Then
                 Return "NULL"
@@ -90,6 +92,7 @@ Namespace CommExtensions
                 Return ToSQL_FK(intField.Value)
             End If
         End Function
+        <Extension()>
         Public Function ToSQL(intField As Integer) As String
             Return Convert.ToString(intField.ToString)
         End Function

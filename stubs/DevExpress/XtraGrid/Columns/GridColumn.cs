@@ -23,6 +23,7 @@ namespace DevExpress.XtraGrid.Columns
         public string Caption { get { return caption; } set { caption = value ?? ""; Changed(); } }
         public string GetCaption() { return caption != "" ? caption : FieldName; }
 
+        public int ColumnHandle { get { return AbsoluteIndex; } }
         public int AbsoluteIndex { get { return View == null ? -1 : View.Columns.IndexOf(this); } }
         public int Width { get { return width; } set { width = System.Math.Max(MinWidth, value); Changed(); } }
         public int MinWidth { get; set; } = 20;

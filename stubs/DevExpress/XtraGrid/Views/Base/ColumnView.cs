@@ -63,6 +63,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
         public object GetRow(int rowHandle) { return IsValidRowHandle(rowHandle) ? DataList[rowHandle] : null; }
         public DataRow GetDataRow(int rowHandle) { var v = GetRow(rowHandle) as DataRowView; return v == null ? null : v.Row; }
+        /// <summary>A row handle is the row's index in the DataSource's list, so the focused handle is the index.</summary>
+        public int GetFocusedDataSourceRowIndex() { return FocusedRowHandle < 0 ? -1 : FocusedRowHandle; }
+        /// <summary>The list the view shows: a table's default view, else the grid's DataSource.</summary>
+        public object DataSource { get { var ds = GridControl == null ? null : GridControl.DataSource; var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
         public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }

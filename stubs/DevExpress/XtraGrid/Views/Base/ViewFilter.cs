@@ -8,6 +8,7 @@ namespace DevExpress.XtraGrid.Views.Base
     {
         readonly ColumnView view;
         public ViewFilter(ColumnView view) { this.view = view; }
+        public void Clear() { view.ClearColumnsFilter(); }
         public int Count { get { return view.Columns.Count(c => c.FilterInfo != null && c.FilterInfo.FilterString != ""); } }
     }
 }

@@ -10,5 +10,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AllowGroup { get; set; } = true;
         public bool AllowColumnMoving { get; set; } = true;
         public bool AllowQuickHideColumns { get; set; } = true;
+        public bool AllowBandMoving { get; set; } = true;
+        public bool ShowBandsInCustomizationForm { get; set; } = true;
     }
 }

@@ -87,6 +87,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
         public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
+        /// <summary>Drawing the filter panel is the renderer's part, not rebuilt; handlers are kept.</summary>
+        public event EventHandler<CustomDrawObjectEventArgs> CustomDrawFilterPanel;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         protected internal void RaisePopupMenuShowing(PopupMenuShowingEventArgs e) { PopupMenuShowing?.Invoke(this, e); }
         /// <summary>Raises PopupMenuShowing for the column header menu; returns the menu unless a handler refused it.</summary>
