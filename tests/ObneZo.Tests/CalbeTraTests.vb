@@ -3,6 +3,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Security.Cryptography
 Imports CalbeTra
+Imports CalbeTra.CommExtensions
 Imports Xunit
 
 Public Class CalbeTraTests
@@ -127,6 +128,17 @@ Public Class CalbeTraTests
         Finally
             listener.Stop()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExtensionsSQL_ForeignKeyZeroOrNothingIsNull()
+        Dim lNone As Integer? = Nothing
+        Dim lZero As Integer = 0
+        Dim lId As Integer? = 17
+        Assert.Equal("NULL", lZero.ToSQL_FK)
+        Assert.Equal("NULL", lNone.ToSQL_FK)
+        Assert.Equal("17", lId.ToSQL_FK)
+        Assert.Equal("N'O''Brien'", "O'Brien".ToSQL)
     End Sub
 
 End Class
