@@ -99,4 +99,12 @@ Public Enum ucMssgBoxTyp
     MB_YesNo = Sicher
     MB_ExclamationCritical = Fehler
     Stop1 = Fehler
+    ''' <summary>
+    ''' Names the goods catalogue and history forms pass.
+    ''' </summary>
+    OKCancelDialog = Fehler
+    ucMssgBoxInformation = Info
+    ucMssgBoxExclamation = Fehler
+    ucMssgBoxYesNo = Sicher
+    WfpError = Fehler
 End Enum
