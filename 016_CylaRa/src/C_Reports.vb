@@ -181,6 +181,13 @@ Public Class C_Reports
     End Function
 
 
+    Public Shared Function Get_R_EUDR(ByVal PathReportTemplate As String, ByVal ID_Kopf As Integer) As XtraReport
+        FillReportVaribles()
+        ' Like R_Foerder, the EUDR report has no legacy route.
+        Return New R_EUDR(PathReportTemplate, ID_Kopf)
+    End Function
+
+
     Public Shared Function Get_R_Users(ByVal PathReportTemplate As String, _
                                       ByVal Kopf_IDs As String) As XtraReport
         FillReportVaribles()

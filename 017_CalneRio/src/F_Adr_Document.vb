@@ -6,6 +6,8 @@ Imports DevExpress.XtraEditors
 Imports LanviVo
 Imports ObraBex
 Imports MidetorLocCore
+Imports WfpLocCore.C_Loc
+Imports LanviVo.C_Position
 
 Public Class F_Adr_Document
     Private bolRun As Boolean

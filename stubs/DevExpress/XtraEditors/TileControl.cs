@@ -11,6 +11,8 @@ namespace DevExpress.XtraEditors
         public int ColumnCount { get; set; }
         public Size DragSize { get; set; }
         public int MaxId { get; set; }
+        public event TileItemClickEventHandler ItemClick;
+        public event TileItemClickEventHandler ItemDoubleClick;
 
         public void OnPropertiesChanged()
         {
@@ -26,7 +28,8 @@ namespace DevExpress.XtraEditors
                     var button = new Button { Text = item.Text, Name = item.Name, Enabled = item.Enabled, Width = width > 40 ? width : 120, Height = 80, Tag = item };
                     if (item.AppearanceItem.Normal.Options.UseBackColor) button.BackColor = item.AppearanceItem.Normal.BackColor;
                     if (item.Elements.Count > 0 && item.Elements[0].Image != null) { button.Image = item.Elements[0].Image; button.TextImageRelation = TextImageRelation.ImageAboveText; }
-                    button.Click += (s, e) => item.OnItemClick();
+                    button.Click += (s, e) => { item.OnItemClick(); if (item.Enabled) ItemClick?.Invoke(this, new TileItemEventArgs { Item = item }); };
+                    button.DoubleClick += (s, e) => { if (item.Enabled) ItemDoubleClick?.Invoke(this, new TileItemEventArgs { Item = item }); };
                     Controls.Add(button);
                 }
             }

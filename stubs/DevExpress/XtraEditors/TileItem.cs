@@ -11,6 +11,7 @@ namespace DevExpress.XtraEditors
         public TileItemAppearances AppearanceItem { get; private set; }
         public List<TileItemElement> Elements { get; private set; }
         public int Id { get; set; }
+        public bool Checked { get; set; }
         public string Name { get; set; }
         public TileItemSize ItemSize { get; set; }
         public int RowCount { get; set; }

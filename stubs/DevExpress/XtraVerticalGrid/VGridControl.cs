@@ -28,7 +28,31 @@ namespace DevExpress.XtraVerticalGrid
         public ShowButtonModeEnum ShowButtonMode { get; set; }
         public int RecordWidth { get; set; } = 100;
         public int RowHeaderWidth { get; set; } = 100;
-        public int FocusedRecord { get; set; }
+        public int FocusedRecord
+        {
+            get { return focusedRecord; }
+            set { int old = focusedRecord; focusedRecord = value; if (old != value) LeftVisibleRecordChanged?.Invoke(this, new Events.IndexChangedEventArgs(value, old)); }
+        }
+        int focusedRecord;
+        public VGridAppearanceCollection Appearance { get; } = new VGridAppearanceCollection();
+        public VGridOptionsFilter OptionsFilter { get; } = new VGridOptionsFilter();
+        public VGridOptionsFind OptionsFind { get; } = new VGridOptionsFind();
+        public VGridOptionsSelectionAndFocus OptionsSelectionAndFocus { get; } = new VGridOptionsSelectionAndFocus();
+        /// <summary>The customization form while it is shown (this stand-in shows none).</summary>
+        public Form CustomizationForm { get; private set; }
+        /// <summary>Raised when the first visible (here: the focused) record changes.</summary>
+        public event System.EventHandler<Events.IndexChangedEventArgs> LeftVisibleRecordChanged;
+        public event System.EventHandler ShowCustomizationForm;
+        public event System.EventHandler<Events.DragRowEventArgs> ProcessDragRow;
+        /// <summary>The data row (DataRowView) of a record, or null.</summary>
+        public object GetRecordObject(int record) { var t = Table; return t == null || record < 0 || record >= t.Rows.Count ? null : t.DefaultView[record]; }
+        /// <summary>The first record from startRecord whose display text in the row equals text, or int.MinValue.</summary>
+        public int LocateByDisplayText(int startRecord, BaseRow row, object text)
+        {
+            for (int r = System.Math.Max(0, startRecord); r < RecordCount; r++)
+                if (row != null && row.Properties.DisplayFormat.GetDisplayText(GetCellValue(row, r)) == System.Convert.ToString(text)) return r;
+            return int.MinValue;
+        }
         public int RecordCount { get { return Table?.Rows.Count ?? 0; } }
 
         /// <summary>A DataTable (or DataView): the rows are made anew from its columns.</summary>

@@ -4,5 +4,7 @@ namespace DevExpress.XtraVerticalGrid
     public class VGridOptionsBehavior
     {
         public bool Editable { get; set; } = true;
+        public bool AllowSort { get; set; } = true;
+        public bool DragRowHeaders { get; set; }
     }
 }

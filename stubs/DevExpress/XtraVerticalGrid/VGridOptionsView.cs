@@ -5,5 +5,8 @@ namespace DevExpress.XtraVerticalGrid
     {
         public bool AutoScaleBands { get; set; }
         public bool ShowButtons { get; set; } = true;
+        public bool ShowRootCategories { get; set; } = true;
+        public bool ShowRootLevelIndent { get; set; } = true;
+        public bool ShowVertLines { get; set; } = true;
     }
 }

@@ -21,6 +21,15 @@ namespace DevExpress.XtraGrid.Columns
         public string FieldName { get; set; } = "";
         public object Tag { get; set; }
         public string Caption { get { return caption; } set { caption = value ?? ""; Changed(); } }
+        /// <summary>The type of the field in the view's data source (a DataView/DataTable column), else object.</summary>
+        public Type ColumnType
+        {
+            get
+            {
+                var view = View?.DataList as System.Data.DataView;
+                return view != null && view.Table.Columns.Contains(FieldName) ? view.Table.Columns[FieldName].DataType : typeof(object);
+            }
+        }
         public string GetCaption() { return caption != "" ? caption : FieldName; }
 
         public int AbsoluteIndex { get { return View == null ? -1 : View.Columns.IndexOf(this); } }

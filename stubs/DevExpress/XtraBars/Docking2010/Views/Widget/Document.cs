@@ -3,11 +3,22 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
-    /// <summary>A widget document: the control it shows, maximized or not.</summary>
+    /// <summary>A widget document: the control it shows in its cell of the view's table, maximized or not.</summary>
     public class Document : BaseDocument
     {
+        public Document() { }
+        public Document(System.ComponentModel.IContainer container) { container?.Add(this); }
         public Control MaximizedControl { get; set; }
         public DocumentManager Manager { get; set; }
+        public string ControlTypeName { get; set; }
+        public int ColumnIndex { get; set; }
+        public int RowIndex { get; set; }
+        public int ColumnSpan { get; set; } = 1;
+        public int RowSpan { get; set; } = 1;
+        public bool IsFloating { get; set; }
+        /// <summary>Docks a floating document back into the view's group.</summary>
+        public void DockTo(StackGroup group) { IsFloating = false; }
+        public DocumentProperties Properties { get; } = new DocumentProperties();
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;
         internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }

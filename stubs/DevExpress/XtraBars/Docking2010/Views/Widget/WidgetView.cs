@@ -1,13 +1,53 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.Widget.WidgetView.
+using System;
+using System.Collections.Generic;
 using System.IO;
+using System.Windows.Forms;
 using System.Xml.Linq;
 
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
-    /// <summary>A view of widget documents; its layout is saved and restored as a small XML document.</summary>
-    public class WidgetView : System.ComponentModel.Component
+    /// <summary>A view of widget documents: a TableLayoutPanel of Rows x Columns, each document's control (asked for by
+    /// QueryControl) in a WidgetContainer at its RowIndex/ColumnIndex with its spans. Its layout is saved and restored as a small XML document.</summary>
+    public class WidgetView : BaseView
     {
+        public WidgetView() { }
+        public WidgetView(System.ComponentModel.IContainer container) : base(container) { }
+        public List<ColumnDefinition> Columns { get; } = new List<ColumnDefinition>();
+        public List<RowDefinition> Rows { get; } = new List<RowDefinition>();
+        public List<BaseDocument> Documents { get; } = new List<BaseDocument>();
+        public LayoutMode LayoutMode { get; set; }
+        public StackGroup RootContainer { get; } = new StackGroup();
+        /// <summary>The group documents are docked to: the root container.</summary>
+        public StackGroup DocumentGroup { get { return RootContainer; } }
+        public event EventHandler<QueryControlEventArgs> QueryControl;
+        public event EventHandler<DeferredControlLoadEventArgs> ControlShown;
+
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }
         public void RestoreLayoutFromStream(Stream stream) { XDocument.Load(stream); }
+
+        internal override void Build(Control container)
+        {
+            int columns = Math.Max(1, Columns.Count), rows = Math.Max(1, Rows.Count);
+            var table = new TableLayoutPanel { Dock = DockStyle.Fill, ColumnCount = columns, RowCount = rows };
+            for (int c = 0; c < columns; c++) table.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 100f / columns));
+            for (int r = 0; r < rows; r++) table.RowStyles.Add(new RowStyle(SizeType.Percent, 100f / rows));
+            container.Controls.Add(table);
+            table.BringToFront();
+            foreach (var d in Documents)
+            {
+                var e = new QueryControlEventArgs(d);
+                QueryControl?.Invoke(this, e);
+                if (e.Control == null) continue;
+                var doc = d as Document;
+                var host = new WidgetContainer { Document = doc, Dock = DockStyle.Fill };
+                e.Control.Dock = DockStyle.Fill;
+                host.Controls.Add(e.Control);
+                d.Control = e.Control;
+                table.Controls.Add(host, Math.Min(doc?.ColumnIndex ?? 0, columns - 1), Math.Min(doc?.RowIndex ?? 0, rows - 1));
+                if (doc != null) { table.SetColumnSpan(host, Math.Max(1, doc.ColumnSpan)); table.SetRowSpan(host, Math.Max(1, doc.RowSpan)); }
+                ControlShown?.Invoke(this, new DeferredControlLoadEventArgs(d, e.Control));
+            }
+        }
     }
 }

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.Widget.DocumentProperties.
+using DevExpress.Utils;
+
+namespace DevExpress.XtraBars.Docking2010.Views.Widget
+{
+    public class DocumentProperties
+    {
+        public DefaultBoolean AllowClose { get; set; }
+    }
+}

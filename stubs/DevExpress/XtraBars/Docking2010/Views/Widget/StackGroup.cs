@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.Widget.StackGroup.
+namespace DevExpress.XtraBars.Docking2010.Views.Widget
+{
+    /// <summary>The root group of a widget view; only its orientation is kept.</summary>
+    public class StackGroup
+    {
+        public System.Windows.Forms.Orientation Orientation { get; set; }
+    }
+}

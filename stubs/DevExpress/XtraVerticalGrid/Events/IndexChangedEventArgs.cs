@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraVerticalGrid.Events.IndexChangedEventArgs.
+namespace DevExpress.XtraVerticalGrid.Events
+{
+    public class IndexChangedEventArgs : System.EventArgs
+    {
+        public IndexChangedEventArgs(int newIndex, int oldIndex) { NewIndex = newIndex; OldIndex = oldIndex; }
+        public int NewIndex { get; }
+        public int OldIndex { get; }
+    }
+}
