@@ -11,6 +11,7 @@ namespace DevExpress.XtraEditors
         public int ColumnCount { get; set; }
         public Size DragSize { get; set; }
         public int MaxId { get; set; }
+        public TileItemCheckMode ItemCheckMode { get; set; }
         public event TileItemClickEventHandler ItemClick;
         public event TileItemClickEventHandler ItemDoubleClick;
 

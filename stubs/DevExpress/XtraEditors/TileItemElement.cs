@@ -8,5 +8,7 @@ namespace DevExpress.XtraEditors
         public string Text { get; set; }
         public Image Image { get; set; }
         public TileItemImageScaleMode ImageScaleMode { get; set; }
+        public TileItemContentAlignment TextAlignment { get; set; }
+        public TileItemAppearances Appearance { get; } = new TileItemAppearances();
     }
 }

@@ -6,5 +6,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
     public class DocumentProperties
     {
         public DefaultBoolean AllowClose { get; set; }
+        public DefaultBoolean AllowDragging { get; set; }
     }
 }
