@@ -139,4 +139,23 @@ Public Class CalneRioTests
         Assert.True(conv.ConvertBack(Windows.Forms.CheckState.Checked))
     End Sub
 
+    <Fact>
+    Public Sub ucAdrVerticalGrid_keeps_marked_columns_and_focuses_the_given_id()
+        Dim dt As New DataTable
+        dt.Columns.Add("ID", GetType(Integer))
+        dt.Columns.Add("NAME", GetType(String)).ExtendedProperties.Add("Visible", True)
+        dt.Columns.Add("INTERN", GetType(String))
+        dt.Rows.Add(7, "A", "x")
+        dt.Rows.Add(42, "B", "y")
+        Dim host As New DevExpress.XtraBars.Docking2010.Views.Widget.WidgetContainer With {
+            .Document = New DevExpress.XtraBars.Docking2010.Views.Widget.Document()}
+        Dim uc As New ucAdrVerticalGrid(dt)
+        host.Controls.Add(uc)
+        ' Columns without a "Visible" mark (but ID) are dropped from the caller's table.
+        Assert.False(dt.Columns.Contains("INTERN"))
+        Assert.Equal(7, uc.getFocusedID())
+        uc.RefreshData(dt, 42)
+        Assert.Equal(42, uc.getFocusedID())
+    End Sub
+
 End Class
