@@ -110,6 +110,17 @@ Public Class JaldeRioListTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceListShowsTheInvoicesOfTheAclWithTheirFreeFields()
+        Exec("INSERT INTO RECH_KOPF (ID_ACL, NUMMER, BRUTTOPREIS) VALUES (1, N'RE-1', 119), (2, N'RE-2', 50)")
+        Exec("INSERT INTO RECH_KOPF_FREE (ID_RECH_KOPF, FREITEXT1) VALUES (1, N'Los 7'), (2, N'Los 8')")
+        Dim rech = ListRows("RECH", GenModuleRegistry.GetModule("RECH").GetDefaultColumnIds("RECH"))
+        Assert.Equal(1, rech.Rows.Count)
+        Assert.Contains("RE-1", rech.Rows(0).ItemArray)
+        Dim free = ListRows("RECH", New List(Of Integer) From {2, 3})
+        Assert.Equal("RE-1", free.Rows.Cast(Of DataRow)().Single()(0))
+    End Sub
+
+    <Fact>
     Public Sub InvoiceListJoinsTheFreeFieldsBeforeTheirLookups()
         Dim from As String = GenModuleRegistry.GetModule("RECH").GetFromSQL(39)
         Assert.Matches("^RECH_KOPF +INNER JOIN RECH_KOPF_FREE .* LEFT JOIN T_RELTABLE T_RELTABLE1 ON T_RELTABLE1.ID = RECH_KOPF_FREE.ID_T_RELTABLE1", from)
