@@ -23,10 +23,11 @@ Public Class CylaRaTests
             c.Open()
         End Using
         Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
-        ' As C_Reports does before it creates a report (FillReportVaribles) and the program at its start.
+        ' As the program at its start: the reports' connection, the user, ACL and language that C_Reports hands on.
         C_RepSharedData.SetConnectionString = _connStr
-        C_RepSharedData.ID_USER = 1
-        C_RepSharedData.ID_ACL = 1
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        WfpLocCore.C_Loc.Language = "DE"
     End Sub
 
     Private Shared Function RepoDbFolder() As String
@@ -78,8 +79,8 @@ Public Class CylaRaTests
         Exec("INSERT INTO HAB (ID_HAB_KOPF, ID_LOS_KOPF, NUMMER, POLTER_NUMMER, ID_T_HOLZART, ID_T_HOLZSORTE, ID_T_ME, MENGE) VALUES (1, 1, N'102', N'P1', 1, 1, 1, 3.25)")
         Exec("INSERT INTO HAB (ID_HAB_KOPF, NUMMER, MENGE) VALUES (2, N'900', 1)")
 
-        ' As C_Reports.Get_R_HAB creates it (no template: the designed layout).
-        Dim lines As String() = Printed(New R_HAB("", "1"))
+        ' As the program asks C_Reports for it (no template: the designed layout).
+        Dim lines As String() = Printed(CylaRa.C_Reports.Get_R_HAB("", "1"))
 
         Assert.Contains("Hieb Nordhang", lines)
         Assert.Contains("FWJ26", lines)
@@ -111,14 +112,14 @@ Public Class CylaRaTests
         Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 12.5, 1, 1000.00, 13)")
         Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, SUBTOTAL, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 1, 12.5, 1, 1000.00, 13)")
 
-        ' As C_Reports.Get_R_RechSo creates it for C_Rech.CreateRechnungDocument (no template): the timber table's
+        ' As C_Rech.CreateRechnungDocument asks C_Reports for it (no template): the timber table's
         ' caption row and rows come from the caller, no goods rows.
         Dim holz As XRTableRow() = {TableRow("Menge", "Preis"), TableRow("12,5 Fm", "1.000,00")}
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Dim lines As String()
         Try
-            lines = Printed(New R_RechSo("", "1", holz, New XRTableRow() {}, Nothing, 0, 0, 0))
+            lines = Printed(CylaRa.C_Reports.Get_R_RechSo("", "1", holz, New XRTableRow() {}, Nothing, 0, 0, 0))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
