@@ -1,3 +1,4 @@
+Imports DevExpress.XtraEditors.Controls
 Imports LanviVo
 Imports LanviVo.C_GlobalApp
 Imports JalviVia.C_GridDX

@@ -314,6 +314,15 @@ Partial Public Class ucAdrTabGemarkung
         End If
     End Sub
 
+    ' No piece held ClearGMapGemarkung: it empties the map's overlays before the grid is read again;
+    ' RefreshGmap draws the shapes of the rows read.
+    Private Sub ClearGMapGemarkung(pClear As Boolean)
+        If Not pClear Then Return
+        For Each ov As GMapOverlay In ucGMapData.Map.Overlays
+            ov.Clear()
+        Next
+    End Sub
+
     Private Sub RefreshGmap(zoomToAll As Boolean)
         Dim impOverlay As GMapOverlay = Nothing
         ' impOverlay ends up as the last overlay, while SelectGeoObject reads overlay 0. These are

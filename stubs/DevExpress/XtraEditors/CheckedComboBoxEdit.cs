@@ -27,9 +27,12 @@ namespace DevExpress.XtraEditors
             foreach (var item in Properties.Items)
                 item.CheckState = values.Any(v => Equals(v, item.Value)) ? CheckState.Checked : CheckState.Unchecked;
         }
+        public event EventHandler<GetDisplayTextEventArgs> GetDisplayText;
         public void RefreshEditValue()
         {
-            Text = string.Join(", ", Properties.Items.Where(i => i.CheckState == CheckState.Checked).Select(i => i.ToString()));
+            var e = new GetDisplayTextEventArgs(EditValue, string.Join(", ", Properties.Items.Where(i => i.CheckState == CheckState.Checked).Select(i => i.ToString())));
+            GetDisplayText?.Invoke(this, e);
+            Text = e.DisplayText;
         }
         protected override void OnClick(EventArgs e)
         {

@@ -44,6 +44,8 @@ namespace DevExpress.XtraTreeList
         public TreeListOptionsCustomization OptionsCustomization { get; } = new TreeListOptionsCustomization();
         public TreeListOptionsLayout OptionsLayout { get; } = new TreeListOptionsLayout();
         public int MinWidth { get; set; }
+        public TreeListAppearanceCollection Appearance { get; } = new TreeListAppearanceCollection();
+        public TreeListOptionsPrint OptionsPrint { get; } = new TreeListOptionsPrint();
         public int TreeLevelWidth { get; set; } = 18;
         public string KeyFieldName { get; set; } = "";
         public string ParentFieldName { get; set; } = "";
@@ -66,6 +68,8 @@ namespace DevExpress.XtraTreeList
         public void BeginUnboundLoad() { BeginUpdate(); }
         public void EndUnboundLoad() { EndUpdate(); }
         public void RefreshDataSource() { RefreshNodes(); }
+        public void ClearNodes() { Nodes.Clear(); }
+        public void BestFitColumns() { foreach (var c in Columns) c.BestFit(); }
         public void ExpandAll() { base.ExpandAll(); }
 
         /// <summary>Adds a node with the values of nodeData (an array: one value a column) under parentNode (Nothing: at the root).</summary>

@@ -21,6 +21,9 @@ namespace DevExpress.XtraBars.Alerter
         public int AutoFormDelay { get; set; } = 7000;
         public HtmlTemplateCollection HtmlTemplates { get; } = new HtmlTemplateCollection();
         public object HtmlImages { get; set; }
+        public bool AutoHeight { get; set; }
+        public bool ShowPinButton { get; set; } = true;
+        public bool AllowHtmlText { get; set; }
         public List<AlertFormCore> AlertFormList { get; } = new List<AlertFormCore>();
         public List<AlertHtmlPopup> HtmlPopupList { get; } = new List<AlertHtmlPopup>();
 
