@@ -52,8 +52,6 @@ namespace DevExpress.XtraGrid.Views.Base
             EndUpdate();
         }
 
-        /// <summary>The grid's data source (null without a grid).</summary>
-        public object DataSource { get { return GridControl == null ? null : GridControl.DataSource; } }
         // Rows: a row handle is the index of the row in the DataSource's list.
         internal IList DataList
         {
