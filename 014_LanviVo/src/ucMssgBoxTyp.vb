@@ -102,4 +102,8 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxExclamation = Fehler
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
+    Fragen = Sicher
+    MB_YesNo = Sicher
+    MB_ExclamationCritical = Fehler
+    Stop1 = Fehler
 End Enum
