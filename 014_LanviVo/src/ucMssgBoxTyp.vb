@@ -31,6 +31,8 @@ Public Enum ucMssgBoxTyp
     ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
     ''' </summary>
     Kritisch = Fehler
+    Highpriority = Fehler
+    CancelCancel = Fehler
     OKCancel = Fehler
     allOkCancel = Fehler
     OKabbruch = Fehler
@@ -107,4 +109,8 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxExclamation = Fehler
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
+    Fragen = Sicher
+    MB_YesNo = Sicher
+    MB_ExclamationCritical = Fehler
+    Stop1 = Fehler
 End Enum
