@@ -7,6 +7,22 @@ namespace DevExpress.XtraRichEdit
     public class RichEditControl : Control
     {
         public DevExpress.XtraRichEdit.API.Native.Document Document { get; } = new DevExpress.XtraRichEdit.API.Native.Document();
+        /// <summary>The document's text box fills the control; an HTML export raises BeforeExport.</summary>
+        public RichEditControl()
+        {
+            Document.Box.Dock = DockStyle.Fill;
+            Controls.Add(Document.Box);
+            Document.BeforeExport = o => BeforeExport?.Invoke(this, new BeforeExportEventArgs(o));
+        }
+        public event BeforeExportEventHandler BeforeExport;
+        public RichEditControlOptions Options { get; } = new RichEditControlOptions();
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
+        /// <summary>The document as HTML (paragraphs as lines); setting it loads HTML.</summary>
+        public string HtmlText
+        {
+            get { return Document.GetHtmlText(Document.Range, null); }
+            set { Document.LoadDocument(new System.IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(value ?? "")), DocumentFormat.Html); }
+        }
         public override string Text { get { return Document.Box.Text; } set { Document.Box.Text = value; } }
         public string RtfText { get { return Document.Box.Rtf; } set { Document.Box.Rtf = value; } }
         public RichEditViewType ActiveViewType { get; set; }

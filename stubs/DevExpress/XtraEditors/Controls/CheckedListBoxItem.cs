@@ -4,12 +4,12 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors.Controls
 {
-    public class CheckedListBoxItem
+    public class CheckedListBoxItem : ListBoxItem
     {
         public CheckedListBoxItem() { }
         public CheckedListBoxItem(object value) { Value = value; }
         public CheckedListBoxItem(object value, string description) { Value = value; Description = description; }
-        public object Value { get; set; }
+        public CheckedListBoxItem(object value, bool isChecked) { Value = value; CheckState = isChecked ? CheckState.Checked : CheckState.Unchecked; }
         public string Description { get; set; }
         public CheckState CheckState { get; set; }
         public override string ToString() { return Description ?? (Value == null ? "" : Value.ToString()); }

@@ -9,7 +9,9 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.EditorButtonCollection Buttons { get; } = new DevExpress.XtraEditors.Controls.EditorButtonCollection();
         public TextEditStyles TextEditStyle { get; set; }
         public event ButtonPressedEventHandler ButtonClick;
-        /// <summary>Raises ButtonClick for one of the buttons (what a click on it does).</summary>
-        public void RaiseButtonClick(object sender, EditorButton button) { ButtonClick?.Invoke(sender, new ButtonPressedEventArgs(button)); }
+        /// <summary>Raised when a button is pressed, before ButtonClick.</summary>
+        public event ButtonPressedEventHandler ButtonPressed;
+        /// <summary>Raises ButtonPressed and ButtonClick for one of the buttons (what a click on it does).</summary>
+        public void RaiseButtonClick(object sender, EditorButton button) { ButtonPressed?.Invoke(sender, new ButtonPressedEventArgs(button)); ButtonClick?.Invoke(sender, new ButtonPressedEventArgs(button)); }
     }
 }

@@ -11,5 +11,6 @@ namespace DevExpress.XtraGrid.Columns
         public bool TabStop { get; set; } = true;
         public bool AllowMove { get; set; } = true;
         public DevExpress.Utils.DefaultBoolean AllowGroup { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
+        public bool ShowCaption { get; set; } = true;
     }
 }

@@ -13,7 +13,31 @@ namespace DevExpress.XtraRichEdit.API.Native
         public void LoadDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
         {
             var text = new System.IO.StreamReader(stream, System.Text.Encoding.Default).ReadToEnd();
-            if (format == DevExpress.XtraRichEdit.DocumentFormat.Rtf) Box.Rtf = text; else Box.Text = text;
+            if (format == DevExpress.XtraRichEdit.DocumentFormat.Rtf) Box.Rtf = text;
+            else if (format == DevExpress.XtraRichEdit.DocumentFormat.Html) Box.Text = HtmlToText(text);
+            else Box.Text = text;
+        }
+        /// <summary>The text of an HTML document: line breaks and paragraph ends become new lines, tags go, entities are decoded.</summary>
+        static string HtmlToText(string html)
+        {
+            var m = System.Text.RegularExpressions.Regex.Match(html, @"<body[^>]*>(.*)</body>", System.Text.RegularExpressions.RegexOptions.Singleline | System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+            if (m.Success) html = m.Groups[1].Value;
+            html = System.Text.RegularExpressions.Regex.Replace(html, @"\r?\n", " ");
+            html = System.Text.RegularExpressions.Regex.Replace(html, @"<br\s*/?>|</p>|</div>", "\n", System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+            html = System.Text.RegularExpressions.Regex.Replace(html, @"<[^>]*>", "");
+            return System.Net.WebUtility.HtmlDecode(html).TrimEnd('\n');
+        }
+        internal Action<object> BeforeExport;
+        /// <summary>The range as an HTML document (lines as paragraphs), in the encoding a BeforeExport handler sets.</summary>
+        public string GetHtmlText(DocumentRange range, DevExpress.Office.Services.IUriProvider provider)
+        {
+            var options = new DevExpress.XtraRichEdit.Export.HtmlDocumentExporterOptions();
+            BeforeExport?.Invoke(options);
+            var sb = new System.Text.StringBuilder();
+            sb.Append("<html><head><meta http-equiv=\"Content-Type\" content=\"text/html; charset=").Append(options.Encoding.WebName).Append("\"></head><body>");
+            foreach (var line in GetText(range).Replace("\r\n", "\n").Split('\n'))
+                sb.Append("<p>").Append(System.Net.WebUtility.HtmlEncode(line)).Append("</p>");
+            return sb.Append("</body></html>").ToString();
         }
         public DocumentRange[] FindAll(string text, SearchOptions options)
         {

@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.Export.HtmlDocumentExporterOptions.
+namespace DevExpress.XtraRichEdit.Export
+{
+    /// <summary>Options of the HTML export: the encoding written in its header.</summary>
+    public class HtmlDocumentExporterOptions
+    {
+        public System.Text.Encoding Encoding { get; set; } = System.Text.Encoding.UTF8;
+    }
+}

@@ -1,0 +1,15 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.RichEditControlOptions.
+using System.ComponentModel;
+namespace DevExpress.XtraRichEdit
+{
+    /// <summary>The settings of a rich edit control (kept; the stand-in shows no rulers).</summary>
+    public class RichEditControlOptions
+    {
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public BookmarkOptions Bookmarks { get; } = new BookmarkOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public DocumentSaveOptions DocumentSaveOptions { get; } = new DocumentSaveOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public HorizontalRulerOptions HorizontalRuler { get; } = new HorizontalRulerOptions();
+    }
+}
