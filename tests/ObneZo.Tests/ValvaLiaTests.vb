@@ -168,3 +168,53 @@ Public Class ValvaLiaTests
         End Using
     End Sub
 End Class
+
+''' <summary>
+''' ucEmail, the mail editor: the address popup removes and adds addresses, Send hands the edited mail to the client.
+''' </summary>
+Public Class ValvaLiaMailTests
+    Private Shared Function Find(Of T As Control)(uc As Control, name As String) As T
+        Return DirectCast(uc.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Picks from the popup of an address field: its label opens it, OK takes the ticks.</summary>
+    Private Shared Sub Pick(uc As ValvaLia.ucEmail, label As String, ticks As Boolean())
+        Dim lbl = Find(Of Control)(uc, label)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lbl, {EventArgs.Empty})
+        Dim list = Find(Of DevExpress.XtraEditors.CheckedListBoxControl)(uc, "checkMailList")
+        Assert.Equal(ticks.Length, list.Items.Count)
+        For i As Integer = 0 To ticks.Length - 1
+            DirectCast(list.Items(i), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = If(ticks(i), CheckState.Checked, CheckState.Unchecked)
+        Next
+        Find(Of Button)(uc, "sbMailAuswahlOK").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub AddressesPickedInThePopupAreTheMailSent()
+        Dim cfg As New CalbeTra.C_MailConfigaration("smtp.example.de", "25") With {.SmtpUserName = "user@example.de", .SmtpFrom = "office@example.de"}
+        Dim client As New CalbeTra.C_MailClient(cfg, New CalbeTra.C_MailData("anna@example.de;bert@example.de") With {
+            .MailCC = "carl@example.de", .MailSubject = "Angebot", .MailBody = "Guten Tag"})
+        Dim sent As CalbeTra.C_MailData = Nothing
+        AddHandler client.OnBeforeEmailSending, Sub(data As CalbeTra.C_MailData, ByRef allow As Boolean)
+                                                    sent = data
+                                                    allow = False
+                                                End Sub
+        Using form As New Form, uc As New ValvaLia.ucEmail
+            form.Controls.Add(uc)
+            uc.run(client)
+            Dim teCC = Find(Of ValvaLia.TEPopUp.TextEditPopUp)(uc, "teCC")
+            teCC.Text = ""
+            Pick(uc, "lcTo", {True, False})   ' bert is taken out of To
+            Pick(uc, "lcCc", {True})          ' carl, offered from the start, is added back to Cc
+            Assert.Equal({"anna@example.de"}, Find(Of ValvaLia.TEPopUp.TextEditPopUp)(uc, "teTo").Items)
+            Find(Of Button)(uc, "sbSend").PerformClick()
+        End Using
+        Assert.NotNull(sent)
+        Assert.Same(sent, client.EmailData)
+        Assert.Equal("anna@example.de", sent.MailTo)
+        Assert.Equal("carl@example.de", sent.MailCC)
+        Assert.Equal("office@example.de", sent.MailFrom)
+        Assert.Equal("Angebot", sent.MailSubject)
+        Assert.Equal("Guten Tag", sent.MailBody)
+    End Sub
+End Class

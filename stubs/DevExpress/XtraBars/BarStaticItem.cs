@@ -6,5 +6,8 @@ namespace DevExpress.XtraBars
     public class BarStaticItem : BarItem
     {
         public BarItemAppearances ItemAppearance { get; } = new BarItemAppearances();
+        public BarStaticItemSize AutoSize { get; set; } = BarStaticItemSize.Content;
+        public System.Drawing.StringAlignment TextAlignment { get; set; }
+        public int Width { get; set; }
     }
 }

@@ -41,6 +41,8 @@ namespace DevExpress.XtraSplashScreen
 
         /// <summary>Shows a splash form of the type (a WaitForm), owned by the parent form when one is given.</summary>
         public static void ShowForm(Type type, bool useFadeIn, bool useFadeOut) { ShowForm(null, type, useFadeIn, useFadeOut, false); }
+        /// <summary>Shows the splash form owned by the form holding the control.</summary>
+        public static void ShowForm(Control parentControl, Type type, bool useFadeIn, bool useFadeOut) { ShowForm(parentControl?.FindForm(), type, useFadeIn, useFadeOut, false); }
         public static void ShowForm(Form parentForm, Type type, bool useFadeIn, bool useFadeOut, bool throwExceptionIfAlreadyOpened)
         {
             if (DefaultSplashForm != null && throwExceptionIfAlreadyOpened) throw new InvalidOperationException("Splash Form has already been displayed");

@@ -45,6 +45,8 @@ namespace DevExpress.XtraTreeList
         public TreeListOptionsLayout OptionsLayout { get; } = new TreeListOptionsLayout();
         public int MinWidth { get; set; }
         public int TreeLevelWidth { get; set; } = 18;
+        public int FixedLineWidth { get; set; } = 2;
+        public TreeListOptionsClipboard OptionsClipboard { get; } = new TreeListOptionsClipboard();
         public string KeyFieldName { get; set; } = "";
         public string ParentFieldName { get; set; } = "";
 
@@ -61,6 +63,29 @@ namespace DevExpress.XtraTreeList
         /// <summary>The columns shown, in their VisibleIndex order.</summary>
         public IEnumerable<TreeListColumn> VisibleColumns { get { return Columns.Where(c => c.VisibleIndex >= 0).OrderBy(c => c.VisibleIndex); } }
 
+        object dataSource;
+        /// <summary>A list of records: one node a record, under the node whose KeyFieldName value is the record's ParentFieldName value (else at the root).</summary>
+        public object DataSource
+        {
+            get { return dataSource; }
+            set
+            {
+                dataSource = value;
+                Nodes.Clear();
+                if (!(value is System.Collections.IEnumerable list)) return;
+                var byKey = new Dictionary<object, TreeListNode>();
+                foreach (object rec in list)
+                {
+                    object parentKey = TreeListNode.RecordValue(rec, ParentFieldName);
+                    TreeListNode parent;
+                    if (parentKey == null || !byKey.TryGetValue(parentKey, out parent)) parent = null;
+                    var node = AppendNode(Columns.Select(c => TreeListNode.RecordValue(rec, c.FieldName)).ToArray(), parent);
+                    node.DataRecord = rec;
+                    object key = TreeListNode.RecordValue(rec, KeyFieldName);
+                    if (key != null && !byKey.ContainsKey(key)) byKey.Add(key, node);
+                }
+            }
+        }
         public void BeginInit() { }
         public void EndInit() { RefreshNodes(); }
         public void BeginUnboundLoad() { BeginUpdate(); }

@@ -5,6 +5,7 @@ namespace DevExpress.XtraTreeList
     {
         public bool MultiSelect { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
+        public bool KeepSelectedOnClick { get; set; } = true;
         public bool EnableAppearanceFocusedRow { get; set; } = true;
         public bool InvertSelection { get; set; }
     }

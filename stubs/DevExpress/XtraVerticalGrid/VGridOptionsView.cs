@@ -5,5 +5,6 @@ namespace DevExpress.XtraVerticalGrid
     {
         public bool AutoScaleBands { get; set; }
         public bool ShowButtons { get; set; } = true;
+        public int FixedLineWidth { get; set; } = 2;
     }
 }

@@ -46,6 +46,14 @@ namespace DevExpress.XtraBars.Ribbon
         public bool Minimized { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
+        RibbonPage selectedPage;
+        /// <summary>The page shown; setting another page raises SelectedPageChanged.</summary>
+        public RibbonPage SelectedPage
+        {
+            get { return selectedPage ?? (Pages.Count > 0 ? Pages[0] : null); }
+            set { if (value == selectedPage) return; selectedPage = value; SelectedPageChanged?.Invoke(this, System.EventArgs.Empty); }
+        }
+        public event System.EventHandler SelectedPageChanged;
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
         public void BeginInit() { }
         public void EndInit() { }

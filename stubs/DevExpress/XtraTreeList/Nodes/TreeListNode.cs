@@ -56,9 +56,18 @@ namespace DevExpress.XtraTreeList.Nodes
         /// <summary>The value of a column given by its index, field name, name or the column itself.</summary>
         public object this[object columnId] { get { return GetValue(columnId); } set { SetValue(columnId, value); } }
 
+        /// <summary>The record of a bound tree list (DataSource) the node shows.</summary>
+        internal object DataRecord;
+        internal static object RecordValue(object record, string field)
+        {
+            if (record == null || string.IsNullOrEmpty(field)) return null;
+            var p = System.ComponentModel.TypeDescriptor.GetProperties(record)[field];
+            return p == null ? null : p.GetValue(record);
+        }
         public object GetValue(object columnId)
         {
             int i = ColumnIndex(columnId);
+            if (i < 0 && DataRecord != null && columnId is string field) return RecordValue(DataRecord, field);
             return i >= 0 && i < values.Count ? values[i] : null;
         }
         public void SetValue(object columnId, object value)

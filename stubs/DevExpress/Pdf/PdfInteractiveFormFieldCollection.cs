@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.Pdf.PdfInteractiveFormFieldCollection.
+namespace DevExpress.Pdf
+{
+    public class PdfInteractiveFormFieldCollection : System.Collections.ObjectModel.Collection<PdfInteractiveFormField>
+    {
+    }
+}

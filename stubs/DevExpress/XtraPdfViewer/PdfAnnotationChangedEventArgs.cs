@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraPdfViewer.PdfAnnotationChangedEventArgs.
+namespace DevExpress.XtraPdfViewer
+{
+    public class PdfAnnotationChangedEventArgs : System.EventArgs
+    {
+    }
+}
