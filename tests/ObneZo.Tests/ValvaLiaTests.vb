@@ -201,6 +201,7 @@ Public Class ValvaLiaMailTests
                                                 End Sub
         Using form As New Form, uc As New ValvaLia.ucEmail
             form.Controls.Add(uc)
+            form.Show()
             uc.run(client)
             Dim teCC = Find(Of ValvaLia.TEPopUp.TextEditPopUp)(uc, "teCC")
             teCC.Text = ""

@@ -8,10 +8,12 @@ using DevExpress.XtraEditors.Controls;
 namespace DevExpress.XtraEditors
 {
     /// <summary>A checked list box over CheckedListBoxItem items or a data source (DisplayMember/ValueMember).</summary>
-    public class CheckedListBoxControl : CheckedListBox
+    public class CheckedListBoxControl : CheckedListBox, System.ComponentModel.ISupportInitialize
     {
         public new event DevExpress.XtraEditors.Controls.ItemCheckEventHandler ItemCheck;
         public event ItemCheckingEventHandler ItemChecking;
+        public void BeginInit() { }
+        public void EndInit() { }
         public bool HotTrackSelectMode { get; set; }
         public bool ReadOnly { get; set; }
         public string CheckMember { get; set; } = "";

@@ -16,7 +16,7 @@ namespace DevExpress.XtraRichEdit
         }
         public event BeforeExportEventHandler BeforeExport;
         public RichEditControlOptions Options { get; } = new RichEditControlOptions();
-        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
+        public object MenuManager { get; set; }
         /// <summary>The document as HTML (paragraphs as lines); setting it loads HTML.</summary>
         public string HtmlText
         {
