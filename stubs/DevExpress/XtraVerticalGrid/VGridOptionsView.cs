@@ -8,5 +8,6 @@ namespace DevExpress.XtraVerticalGrid
         public bool ShowRootCategories { get; set; } = true;
         public bool ShowRootLevelIndent { get; set; } = true;
         public bool ShowVertLines { get; set; } = true;
+        public int FixedLineWidth { get; set; } = 2;
     }
 }

@@ -49,12 +49,13 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
         RibbonPage selectedPage;
         public event RibbonPageChangingEventHandler SelectedPageChanging;
-        /// <summary>The page shown (the first page until one is chosen); SelectedPageChanging can refuse a change.</summary>
+        /// <summary>The page shown (the first page until one is chosen); SelectedPageChanging can refuse a change, SelectedPageChanged follows one.</summary>
         public RibbonPage SelectedPage
         {
             get { return selectedPage ?? (Pages.Count > 0 ? Pages[0] : null); }
-            set { var e = new RibbonPageChangingEventArgs(value); SelectedPageChanging?.Invoke(this, e); if (!e.Cancel) selectedPage = value; }
+            set { if (value == selectedPage) return; var e = new RibbonPageChangingEventArgs(value); SelectedPageChanging?.Invoke(this, e); if (e.Cancel) return; selectedPage = value; SelectedPageChanged?.Invoke(this, System.EventArgs.Empty); }
         }
+        public event System.EventHandler SelectedPageChanged;
         internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
         public void BeginInit() { }
         public void EndInit() { }
