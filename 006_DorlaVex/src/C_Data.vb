@@ -404,7 +404,7 @@ Public Class C_Data
 
 #Region "ExecuteSQL"
 
-    Public Shared Sub ExecuteSQLsp(pSpSQL As String, pParameter() As SqlParameter)
+    Public Shared Sub ExecuteSQLsp(pSpSQL As String, ParamArray pParameter() As SqlParameter)
         Dim wrInTransAction As Boolean = False
         Try
             Dim Cmd As New SqlCommand(pSpSQL, _myConnection)

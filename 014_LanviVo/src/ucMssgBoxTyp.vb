@@ -42,6 +42,7 @@ Public Enum ucMssgBoxTyp
     ShowExcl = Fehler
     Exclamation = Fehler
     Warnung = Fehler
+    Warnen = Fehler
     CriticalError = Fehler
     OK = Info
     ok_ = Info

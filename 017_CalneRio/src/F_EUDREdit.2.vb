@@ -234,4 +234,7 @@ Partial Public Class F_EUDREdit
         Return ucEudrKopf.Grid
     End Function
 
+    Private Sub mk(ByVal AddonID As Integer)
+        RefreshData()
+    End Sub
 End Class

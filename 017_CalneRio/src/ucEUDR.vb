@@ -15,6 +15,7 @@ Imports DorlaVex
 Imports MidetorLocCore
 Imports MidetorNGgen
 Imports MidetorSVGImageGallery
+Imports WfpSVGImageGallery
 
 Partial Public Class ucEUDR
     ''' <summary>

@@ -505,7 +505,7 @@ Public Class c_format
 
     End Function
 
-    Public Shared Function replaceIlegallCharFilename(pFilename As String, pReplaceBy As String) As String
+    Public Shared Function replaceIlegallCharFilename(pFilename As String, Optional pReplaceBy As String = "_") As String
 
         ' Each invalid character becomes pReplaceBy: "a:b?c" with "_" gives "a_b_c" where those
         ' characters are invalid. The set depends on the platform.

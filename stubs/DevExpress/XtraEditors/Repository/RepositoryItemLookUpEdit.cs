@@ -10,6 +10,12 @@ namespace DevExpress.XtraEditors.Repository
         public LookUpColumnInfoCollection Columns { get; private set; }
         public SearchMode SearchMode { get; set; }
         public int AutoSearchColumnIndex { get; set; }
+        public bool ShowHeader { get; set; } = true;
+        public bool ShowFooter { get; set; } = true;
+        /// <summary>Kept; typed text not in the list is not taken as a value by the stand-in.</summary>
+        public DevExpress.Utils.DefaultBoolean AcceptEditorTextAsNewValue { get; set; }
+        /// <summary>The DataSource row whose ValueMember equals the value, or null.</summary>
+        public object GetDataSourceRowByKeyValue(object keyValue) { return GetRowByKeyValue(keyValue); }
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHeader { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }

@@ -39,6 +39,7 @@ namespace DevExpress.XtraGrid.Columns
         public int VisibleWidth { get { return Visible ? width : 0; } }
         public void BestFit() { Width = System.Math.Max(MinWidth, GetCaption().Length * 8 + 16); }
 
+        public DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum ShowButtonMode { get; set; }
         public bool Visible
         {
             get { return visibleIndex >= 0; }

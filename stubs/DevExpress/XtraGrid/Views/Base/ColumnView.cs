@@ -75,6 +75,15 @@ namespace DevExpress.XtraGrid.Views.Base
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }
         public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }
         public void SetFocusedRowCellValue(string fieldName, object value) { SetRowCellValue(FocusedRowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
+        /// <summary>The handle of the first row whose field equals the value (compared as text), or GridControl.InvalidRowHandle.</summary>
+        public int LocateByValue(string fieldName, object value)
+        {
+            for (int i = 0; i < RowCount; i++)
+                if (Convert.ToString(GetRowCellValue(i, fieldName)) == Convert.ToString(value)) return i;
+            return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        }
+        /// <summary>A row handle is the list index, so this is the row's cell value.</summary>
+        public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) { return GetRowCellValue(listSourceRowIndex, fieldName); }
         public int TopRowIndex { get; set; }
         public void MoveFirst() { if (RowCount > 0) FocusedRowHandle = 0; }
         public void MoveLast() { FocusedRowHandle = RowCount - 1; }

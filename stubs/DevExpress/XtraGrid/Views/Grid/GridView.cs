@@ -78,6 +78,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Hit testing is not done; a point hits no row.</summary>
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
 
+        /// <summary>The view's layout information.</summary>
+        public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridViewInfo GetViewInfo() { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridViewInfo(this); }
         public event PopupMenuShowingEventHandler PopupMenuShowing;
         public event InitNewRowEventHandler InitNewRow;
         public event RowAllowEventHandler GroupRowCollapsing;
