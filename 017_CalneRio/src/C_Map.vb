@@ -1204,7 +1204,7 @@ Public Class C_Map
             CType(_marker, GMap.NET.WindowsForms.Markers.GMarkerGoogle).Type = GetPoiMarkerIcon(IsActive)
         End If
     End Sub
-    Public Shared Sub SetTextAppearance(ByRef _markertext As GMap.NET.WindowsForms.Markers.GMapMarkerLabel, IsActive As Boolean)
+    Public Shared Sub SetTextAppearance(ByRef _markertext As GMap.NET.WindowsForms.Markers.GMapMarkerLabel, Optional IsActive As Boolean = True)
         If IsActive Then
             _markertext.Fill = New SolidBrush(Color.FromArgb(155, Color.Green))
         Else

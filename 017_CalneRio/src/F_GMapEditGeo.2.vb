@@ -305,4 +305,8 @@ Partial Public Class F_GMapEditGeo
 #End Region
 
 
+    ''' <summary>The user's choice to show the tooltips always is stored for the next map.</summary>
+    Private Sub TooltipVisibilityChanged(isAlwaysVisible As Boolean)
+        C_Map.SetTooltipVisibility(isAlwaysVisible)
+    End Sub
 End Class

@@ -474,8 +474,8 @@ Partial Public Class F_GMapEditGeo
         ' Each text gets a new Guid as Id and is linked to IdTable.
         Dim gmcLabel As GMapMarkerLabel = C_GMapComm.SetTextfield(pointPosition,
                                                                   textValue,
-                                                                  New GeoTagPOI(pType:="TEXT", Id:=Guid.NewGuid.ToString, IDTable:=IdTable, Caption:=""),
-                                                                  go:=goObject)
+                                                                  New GeoTagPOI("TEXT", Guid.NewGuid.ToString, IdTable, ""),
+                                                                  goObject)
 
         C_Map.SetTextAppearance(gmcLabel)
 
@@ -488,10 +488,10 @@ Partial Public Class F_GMapEditGeo
 
         Dim gmt = GMarkerGoogle.GetGMarkerTypeByName(symbolName)
         ' The symbol type is stored in the tag and is also passed on to draw the marker.
-        C_GMapComm.SetPoint(pointPosition:=pointPosition,
-                             pointAppearance:=New GeoTagPOI(pType:="SYMBOL", Id:=Guid.NewGuid.ToString, IDTable:=IdTable, Caption:="") With {.PoiSymbol = gmt},
-                             go:=goObject,
-                             goglt:=gmt)
+        C_GMapComm.SetPoint(pointPosition, "",
+                             New GeoTagPOI("SYMBOL", Guid.NewGuid.ToString, IdTable, "") With {.PoiSymbol = gmt},
+                             goObject,
+                             gmt)
 
     End Sub
 
@@ -501,10 +501,10 @@ Partial Public Class F_GMapEditGeo
     Private Sub AddMarkerPictureToMap(pointPosition As PointLatLng, bImage As Byte())
 
         ' Pictures use GMarkerGoogleType.none, so only the stored image marks the point.
-        C_GMapComm.SetPoint(pointPosition:=pointPosition,
-                             pointAppearance:=New GeoTagPOI(pType:="PICTURE", Id:=Guid.NewGuid.ToString, IDTable:=IdTable, Caption:="") With {.Image = bImage},
-                             go:=goObject,
-                             goglt:=GMarkerGoogleType.none)
+        C_GMapComm.SetPoint(pointPosition, "",
+                             New GeoTagPOI("PICTURE", Guid.NewGuid.ToString, IdTable, "") With {.Image = bImage},
+                             goObject,
+                             GMarkerGoogleType.none)
 
 
     End Sub

@@ -4,6 +4,7 @@ Imports GMap.NET.MapProviders
 Imports GMap.NET.WindowsForms
 Imports GMap.NET.WindowsForms.Markers
 Imports ZenroRa
+Imports ZenroRa.C_GMapComm
 
 Partial Public Class F_GMapEditGeo
   Inherits DevExpress.XtraBars.Ribbon.RibbonForm

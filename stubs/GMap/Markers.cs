@@ -92,6 +92,8 @@ namespace GMap.NET.WindowsForms.Markers
             Size = s; Offset = new Point(-s.Width / 2, -s.Height / 2);
         }
         public string Text { get; set; }
+        /// <summary>The label's text (another name for Text).</summary>
+        public string TextValue { get { return Text; } set { Text = value; } }
         public Font Font { get; set; }
         public Brush TextBrush { get; set; }
         public static readonly Brush DefaultFill = new SolidBrush(Color.FromArgb(155, Color.White));
