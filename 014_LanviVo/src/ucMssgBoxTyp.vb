@@ -31,6 +31,8 @@ Public Enum ucMssgBoxTyp
     ''' Names 017_CalneRio passes: error, warning and info boxes, and yes/no questions.
     ''' </summary>
     Kritisch = Fehler
+    consError = Fehler
+    IconInformation = Info
     Highpriority = Fehler
     CancelCancel = Fehler
     OKCancel = Fehler

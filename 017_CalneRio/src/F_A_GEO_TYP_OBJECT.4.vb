@@ -197,7 +197,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
                 ' A name starting with a digit passes the character check above, so it is rejected
                 ' separately.
-                If IsNumeric(uctFieldNamePhysical.Value.ToCharArray(0)) Then
+                If IsNumeric(uctFieldNamePhysical.Value.ToCharArray()(0)) Then
                     C_MssgBox.Meldung("FE-GO-07", ucMssgBoxTyp.Fehler)
                     uctFieldNamePhysical.Focus()
                     Exit Sub

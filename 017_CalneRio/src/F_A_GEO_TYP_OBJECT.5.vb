@@ -163,7 +163,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
 
                 ' The AndAlso keeps an empty name from reaching ToCharArray(0). For example
                 ' "1Feld" is rejected, while the table name gets no such check.
-                If uctFieldNamePhysical.Value <> "" AndAlso IsNumeric(uctFieldNamePhysical.Value.ToCharArray(0)) Then
+                If uctFieldNamePhysical.Value <> "" AndAlso IsNumeric(uctFieldNamePhysical.Value.ToCharArray()(0)) Then
                     C_MssgBox.Meldung("FE-GO-07", ucMssgBoxTyp.Critical, "", "")
                     uctFieldNamePhysical.Focus()
                     Exit Sub

@@ -18,7 +18,7 @@ Partial Public Class F_A_T_KLR_BEREICH
 #Region ".. Refresh Grid .."
     Private Sub RefreshGrid(ByVal SelID As Integer)
         ' The leading "0" keeps the bound value numeric when no table is chosen.
-        gcBereich.DataSource = C_Data.Table(iSQLSel:="midetor_T_KLR_BEREICH_SEL", aParam:={C_Data.ParBindInt32("ID_T_KLR_TABELLE", "0" + uchKLRTable.ValueID)})
+        gcBereich.DataSource = C_Data.Table("midetor_T_KLR_BEREICH_SEL", {C_Data.ParBindInt32("ID_T_KLR_TABELLE", "0" + uchKLRTable.ValueID)})
         ' Captions come from the editors; columns without an editor are hidden.
         For col = 0 To gvBereich.Columns.Count - 1
             'Komponente GRid - vymena titulkov
@@ -111,7 +111,7 @@ Partial Public Class F_A_T_KLR_BEREICH
     Private Sub bbiBearbeiten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
         uchKLRTable.ValueCheck()
         'Kontrola Povinnych udajov
-        If LanviVo.C_Layout.RequiredCheckDX(, gcKLRTabelle) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcKLRTabelle) Then
             EnableButtons(False)
             bbiNeu.Tag = ""
             ucnNummer.Focus()
@@ -122,19 +122,19 @@ Partial Public Class F_A_T_KLR_BEREICH
 #Region ".. Speichern .."
     Private Sub bbiSpeichern_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         'Kontrola Povinnych udajov
-        If LanviVo.C_Layout.RequiredCheckDX(, gcMain) Then
+        If LanviVo.C_Layout.RequiredCheckDX("", gcMain) Then
         Else
             Exit Sub
         End If
         'Kontrola jedinecnosti Nummeru
         If UniqueNummer() Then
-            C_MssgBox.Meldung(iMessID:="FE-GL-02", iMssgBoxTyp:=ucMssgBoxTyp.Hint)
+            C_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.Hint)
             ucnNummer.Focus()
             Exit Sub
         End If
         'Kontrola jedinecnosti ID 
         If UniqueID() Then
-            C_MssgBox.Meldung(iMessID:="FE-GL-03", iMssgBoxTyp:=ucMssgBoxTyp.Hint)
+            C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.Hint)
             ucnID.Focus()
             Exit Sub
         End If
@@ -151,7 +151,7 @@ Partial Public Class F_A_T_KLR_BEREICH
                      C_Data.ParBindDec("LDNR", 10, 0, IIf(ucnLDNR.Value = "", Nothing, ucnLDNR.Value)), _
                      C_Data.ParBindDec("STANDART", 1, 0, IIf(uccStandart.ValueChecked = True, 1, 0)), _
                      C_Data.ParBindDec("UNZULASSIG", 1, 0, IIf(uccUnzulassig.ValueChecked = True, 1, 0))}
-            C_Data.Table(iSQLSel:="midetor_T_KLR_BEREICH_INS", aParam:=arPar)
+            C_Data.Table("midetor_T_KLR_BEREICH_INS", arPar)
             sID = ucnID.Value
         Else
             'updatujeme
@@ -272,7 +272,7 @@ Partial Public Class F_A_T_KLR_BEREICH
                    " WHERE T_KLR_BEREICH.NUMMER ='" & Replace(ucnNummer.Value, "'", "''") & "'" & _
                    " AND T_KLR_BEREICH.UNZULASSIG = " & IIf(uccUnzulassig.ValueChecked = True, 1, 0) & sID
             'Ziskame pocet zaznamov (mel by byt 0) a ak nie je 0 vratime TRUE ako chybovu hodnutu
-            UniqueNummer = C_Data.Table(iSQLSel:=sSQL).Rows(0)("POCET")
+            UniqueNummer = C_Data.Table(sSQL).Rows(0)("POCET")
         End If
     End Function
     ''' <summary>
@@ -280,7 +280,7 @@ Partial Public Class F_A_T_KLR_BEREICH
     ''' </summary>
     Private Sub ucnNummer_ValueChanged() Handles ucnNummer.ValueChanged
         If UniqueNummer() Then
-            C_MssgBox.Meldung(iMessID:="FE-GL-02", iMssgBoxTyp:=ucMssgBoxTyp.Hint)
+            C_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.Hint)
             ucnNummer.Focus()
         End If
     End Sub
@@ -303,12 +303,12 @@ Partial Public Class F_A_T_KLR_BEREICH
                    " FROM T_KLR_BEREICH " & _
                    " WHERE T_KLR_BEREICH.ID =" & iID.ToString(System.Globalization.CultureInfo.InvariantCulture) & sID
             'Ziskame pocet zaznamov (mel by byt 0) a ak nie je 0 vratime TRUE ako chybovu hodnutu
-            UniqueID = C_Data.Table(iSQLSel:=sSQL).Rows(0)("POCET")
+            UniqueID = C_Data.Table(sSQL).Rows(0)("POCET")
         End If
     End Function
     Private Sub ucnID_ValueChanged() Handles ucnID.ValueChanged
         If UniqueID() Then
-            C_MssgBox.Meldung(iMessID:="FE-GL-03", iMssgBoxTyp:=ucMssgBoxTyp.Hint)
+            C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.Hint)
             ucnID.Focus()
         End If
     End Sub

@@ -236,7 +236,7 @@ Partial Public Class F_A_T_MASSNAHME
     End Sub
 
     Private Sub bbiPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
-        C_PrintXtra.DruckPreview(gcMassnahme, Me.Text, ucMsgDirection.Landscape)
+        C_PrintXtra.DruckPreview(gcMassnahme, Me.Text, 1)
     End Sub
 
     Private Sub rpgExport_CaptionButtonClick(sender As Object, e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles rpgExport.CaptionButtonClick

@@ -6,6 +6,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraReports.UI
 Imports Newtonsoft.Json
 Imports LanviVo
+Imports LanviVo.C_Position
 Imports LanviVo.C_Externals
 Imports LanviVo.FileOpen_Save.C_ExplorerInfoPopup
 Imports CalbeTra.C_DebugInfo

@@ -4,6 +4,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraRichEdit
 Imports LanviVo
+Imports LanviVo.C_Position
 Imports CalbeTra
 Imports JalviVia
 Imports ObraBex

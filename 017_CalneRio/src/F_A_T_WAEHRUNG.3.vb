@@ -319,7 +319,7 @@ Partial Public Class F_A_T_WAEHRUNG
     End Sub
 
     Private Sub bbiPrintPreview_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiPrintPreview.ItemClick
-        C_PrintXtra.DruckPreview(gcWaehrung, Me.Text, grXtra.Gitter)
+        C_PrintXtra.DruckPreview(gcWaehrung, Me.Text, 1)
     End Sub
 
     Private Sub rpgExport_CaptionButtonClick(sender As Object, e As RibbonPageGroupEventArgs) Handles rpgExport.CaptionButtonClick

@@ -22,7 +22,7 @@ Partial Public Class F_A_T_WAREN_GR
         Call ValueData()
         Call RefreshWarenGr(0)
         Call EnableButtons(True)
-        Call C_Position.LoadFormDX(Me, gcEinheit, gcGruppe)
+        Call C_Position.LoadFormDX(Me, {gcEinheit, gcGruppe})
         Me.ShowDialog()
     End Sub
     Private Sub ValueData()

@@ -1,5 +1,6 @@
 Imports System.Drawing
 Imports System.ComponentModel
+Imports ComponentModel = System.ComponentModel
 Imports System.Windows.Forms
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors

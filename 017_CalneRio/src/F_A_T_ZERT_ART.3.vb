@@ -4,6 +4,7 @@ Option Explicit On
 Imports System.IO
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports LanviVo
 Imports CalbeTra
 Imports JalviVia

@@ -62,6 +62,6 @@ Public Class F_LocControls
 
     Private Sub sbClipboard_Click(sender As Object, e As EventArgs) Handles sbClipboard.Click
         ' GO puts the text and control inserts in separate batches, with the text first.
-        System.Windows.Clipboard.SetText(meString.Text & vbCrLf & "GO" & vbCrLf & meControls.Text)
+        System.Windows.Forms.Clipboard.SetText(meString.Text & vbCrLf & "GO" & vbCrLf & meControls.Text)
     End Sub
 End Class

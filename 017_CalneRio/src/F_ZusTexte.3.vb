@@ -141,4 +141,10 @@ Partial Public Class F_ZusTexte
         bolLoad = False
     End Sub
 
+    ''' <summary>Written for the build: True when another text (ID other than pID) already has the name pKurz.</summary>
+    Private Function UniqueKurz(pID As Integer, pKurz As String) As Boolean
+        Return CInt(Table("SELECT COUNT(*) FROM T_ZUSTEXTE WHERE KURZ = @KURZ AND ID <> @ID",
+                          ParBindNVarCh("KURZ", 40, pKurz), ParBindInt32("ID", pID)).Rows(0).Item(0)) > 0
+    End Function
+
 End Class

@@ -6,6 +6,9 @@ namespace DevExpress.XtraBars
         bool isChecked;
         public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
+        public BarCheckStyles CheckStyle { get; set; }
+        /// <summary>The radio group of the item; kept.</summary>
+        public int GroupIndex { get; set; }
         public bool Checked
         {
             get { return isChecked; }

@@ -29,6 +29,8 @@ namespace DevExpress.XtraTab
         }
         /// <summary>Which header buttons show; kept, the WinForms tabs show their own.</summary>
         public DevExpress.Utils.DefaultBoolean HeaderAutoFill { get; set; }
+        /// <summary>Whether the tab headers show; kept, the WinForms tabs show their own.</summary>
+        public DevExpress.Utils.DefaultBoolean ShowTabHeader { get; set; }
         /// <summary>Where the headers stand, as the TabControl's Alignment.</summary>
         public TabHeaderLocation HeaderLocation
         {

@@ -94,6 +94,9 @@ namespace DevExpress.XtraTreeList
         public void EndUnboundLoad() { EndUpdate(); }
         public void RefreshDataSource() { RefreshNodes(); }
         public void ClearNodes() { Nodes.Clear(); }
+        /// <summary>The checked nodes, at every level.</summary>
+        public List<TreeListNode> GetAllCheckedNodes() { return AllNodes().Where(n => n.Checked).ToList(); }
+        public void UncheckAll() { foreach (var n in AllNodes()) n.Checked = false; }
         public void BestFitColumns() { foreach (var c in Columns) c.BestFit(); }
         public void ExpandAll() { base.ExpandAll(); }
 

@@ -11,6 +11,7 @@ namespace DevExpress.XtraTreeList
         public bool AutoWidth { get; set; } = true;
         public bool ShowButtons { get; set; } = true;
         public bool ShowFooter { get; set; }
+        public bool ShowPreview { get; set; }
         public bool ShowAutoFilterRow { get; set; }
         public bool ShowCheckBoxes { get; set; }
         public DefaultNodeCheckBoxStyle CheckBoxStyle { get; set; }

@@ -7,5 +7,6 @@ namespace DevExpress.XtraEditors.Controls
         public ListBoxItem() { }
         public ListBoxItem(object value) { Value = value; }
         public object Value { get; set; }
+        public object Tag { get; set; }
     }
 }

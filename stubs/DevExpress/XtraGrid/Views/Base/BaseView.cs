@@ -53,5 +53,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void RestoreLayoutFromXml(string xmlFile) { RestoreLayoutCore(XDocument.Load(xmlFile).Root); }
         /// <summary>Whether the grid's focused view is this one.</summary>
         public bool IsFocusedView { get { return GridControl != null && ReferenceEquals(GridControl.FocusedView, this); } }
+        /// <summary>Whether this view is a detail (a view of the grid other than its main view).</summary>
+        public bool IsDetailView { get { return GridControl != null && !ReferenceEquals(GridControl.MainView, this); } }
     }
 }

@@ -7,5 +7,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public DetailMode DetailMode { get; set; }
         public bool ShowDetailTabs { get; set; } = true;
         public bool EnableMasterViewMode { get; set; } = true;
+        public DevExpress.Utils.DefaultBoolean ShowEmbeddedDetailIndent { get; set; }
     }
 }
