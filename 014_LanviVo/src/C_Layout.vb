@@ -175,7 +175,7 @@ Public Class C_Layout
     ''' <summary>
     ''' Fehlermeldung mit Parameter CtrlName = FE-GL-49
     ''' </summary>
-    Public Shared Function RequiredCheckDX(errCode As String, gc As DevExpress.XtraEditors.GroupControl) As Boolean
+    Public Shared Function RequiredCheckDX(Optional errCode As String = Nothing, Optional gc As DevExpress.XtraEditors.GroupControl = Nothing) As Boolean
 
         Return RequiredCheckDX(errCode, gc, False, Nothing)
     End Function

@@ -63,6 +63,7 @@ Public Enum ucMssgBoxTyp
     StopNull = Fehler
     IconError = Fehler
     omtFehler = Fehler
+    omtFrage = Sicher
     mError = Fehler
     Warning = Fehler
     Exklamation = Fehler

@@ -5,6 +5,7 @@ Imports LanviVo.C_Comm
 Imports LanviVo.C_Position
 Imports CalbeTra
 Imports CalbeTra.C_Uni
+Imports CalneRio.C_Uni
 Imports JalviVia
 Imports JalviVia.C_Layout
 Imports MidetorLocCore.C_Loc

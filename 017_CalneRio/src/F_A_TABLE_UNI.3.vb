@@ -26,7 +26,7 @@ Partial Public Class F_A_TABLE_UNI
         ' name.
         Dim tbl As DataTable = Table("SELECT  COLUMN_NAME,DATA_TYPE,CHARACTER_MAXIMUM_LENGTH, CASE WHEN UPPER(IS_NULLABLE) IN ('NO','NEIN') THEN 1 ELSE 0 END IS_REQUIRED FROM information_schema.columns  WHERE TABLE_NAME = '" & tbl_Name & "' ")
         If tbl.Rows.Count = 0 Then
-            ucMssgBox("Aktion ist nicht möglich. Ungültige Tabelle [" & tbl_Name & "]", ucMssgBoxTyp.omtFehler)
+            C_MssgBox.ucMssgBox("Aktion ist nicht möglich. Ungültige Tabelle [" & tbl_Name & "]", ucMssgBoxTyp.omtFehler)
             Return False
         End If
         For i As Integer = 0 To tbl.Rows.Count - 1
@@ -74,7 +74,7 @@ Partial Public Class F_A_TABLE_UNI
         Dim bol_col As New List(Of String) From {"ID", "NUMMER", "KURZ", "LANG", "LDNR", "STANDART", "UNZULASSIG"} ' Vergleichecollection 
         For i As Integer = 0 To bol_col.Count - 1
             If Not tbl_Columns.Contains(bol_col(i)) Then
-                ucMssgBox("Aktion ist nicht möglich. Spalte fehlt [" & bol_col(i) & "] ", ucMssgBoxTyp.omtFehler)
+                C_MssgBox.ucMssgBox("Aktion ist nicht möglich. Spalte fehlt [" & bol_col(i) & "] ", ucMssgBoxTyp.omtFehler)
                 Return False
             End If
         Next

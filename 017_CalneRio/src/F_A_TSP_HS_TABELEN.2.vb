@@ -9,6 +9,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports LanviVo
+Imports LanviVo.C_Position
 Imports PelviRio
 Imports CalbeTra
 Imports JalviVia.C_GridView_Menu

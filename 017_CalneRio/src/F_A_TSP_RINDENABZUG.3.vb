@@ -4,6 +4,7 @@ Imports DevExpress.XtraLayout
 Imports DevExpress.XtraPdfViewer
 Imports DevExpress.XtraTreeList
 
+Imports JalviVia
 Imports JalviVia.C_GridDX
 Imports DorlaVex
 

@@ -7,6 +7,7 @@ Imports LanviVo
 Imports CalbeTra
 Imports ValvaLia
 Imports JalviVia
+Imports JalviVia.C_GridDX
 Imports DorlaVex
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraPrinting

@@ -9,6 +9,9 @@ Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports LanviVo
 Imports JalviVia
 Imports ValvaLia
+Imports ValvaLia.C_Focus
+Imports LanviVo.C_Position
+Imports JalviVia.C_PrintXtra
 Imports DorlaVex
 Imports WfpLocCore
 Imports Microsoft.Data.SqlClient

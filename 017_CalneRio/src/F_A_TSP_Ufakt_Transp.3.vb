@@ -173,7 +173,7 @@ Partial Public Class F_A_TSP_UFAKT_TRANSP
                 selID = CInt(gvUfakt.GetDataRow(gvUfakt.FocusedRowHandle).Item("ID").ToString)
             End If
 
-            C_layout.ExecuteFormatSQL("TSP_UFAKT_TRANSP", "ID", selID,
+            LanviVo.C_Layout.ExecuteFormatSQL("TSP_UFAKT_TRANSP", "ID", selID,
                                       {{"ORDNUNG", ucnOrdnung},
                                       {"ID_T_HOLZART", uchHA},
                                       {"ID_T_HOLZSORTE", uchHS},

@@ -235,7 +235,7 @@ Partial Public Class F_A_T_KAT_JOURNAL
             ' Saving an entry marked as default clears the flag on every other row, so at most one
             ' entry stays default. Saving with the box unchecked leaves the other rows as they
             ' are.
-            Dim ReturnValue As Integer = C_Data.ExecuteSQL("UPDATE T_KAT_JOURNAL SET STANDART = 0 WHERE ID <> " & SelID)
+            C_Data.ExecuteSQL("UPDATE T_KAT_JOURNAL SET STANDART = 0 WHERE ID <> " & SelID)
         End If
 
         Call EnableButtons(True)

@@ -14,7 +14,7 @@ namespace DevExpress.XtraEditors
         public event ItemCheckingEventHandler ItemChecking;
         public void BeginInit() { }
         public void EndInit() { }
-        public bool HotTrackSelectMode { get; set; }
+        public HotTrackSelectMode HotTrackSelectMode { get; set; } = HotTrackSelectMode.SelectItemOnHotTrack;
         public bool ReadOnly { get; set; }
         public string CheckMember { get; set; } = "";
         public int ItemCount { get { return Items.Count; } }

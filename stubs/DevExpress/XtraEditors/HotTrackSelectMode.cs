@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.HotTrackSelectMode.
+namespace DevExpress.XtraEditors
+{
+    public enum HotTrackSelectMode { SelectItemOnHotTrack, SelectItemOnHotTrackEx, SelectItemOnClick }
+}
