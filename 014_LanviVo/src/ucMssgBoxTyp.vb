@@ -66,6 +66,7 @@ Public Enum ucMssgBoxTyp
     StopNull = Fehler
     IconError = Fehler
     omtFehler = Fehler
+    omtFrage = Sicher
     mError = Fehler
     Warning = Fehler
     Exklamation = Fehler
