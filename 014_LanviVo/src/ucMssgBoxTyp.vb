@@ -109,4 +109,5 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxExclamation = Fehler
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
+    ScreenFehler = Fehler
 End Enum

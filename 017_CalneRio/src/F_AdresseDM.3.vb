@@ -93,7 +93,7 @@ Partial Public Class F_AdresseDM
                 docFoerderung.Properties.AllowClose = DevExpress.Utils.DefaultBoolean.False
 
             Case Else
-                ucMssgBox("HOHOHO", ucMssgBoxTyp.Information, "", "")
+                C_MssgBox.ucMssgBox("HOHOHO", ucMssgBoxTyp.Information, "", "")
 
         End Select
     End Sub
@@ -282,6 +282,16 @@ Partial Public Class F_AdresseDM
         ' True only when the compact panel was reloaded.
         Return bolDataChanged
     End Function
+    Private Sub OnButtonCloseClick()
+        ' The close button of a maximized editor restores its panel, as the restore button does.
+        ' The editor the button was clicked in holds the focus.
+        For Each pDoc As DevExpress.XtraBars.Docking2010.Views.Widget.Document In wvAdr.Documents
+            If pDoc.MaximizedControl IsNot Nothing AndAlso pDoc.MaximizedControl.ContainsFocus Then
+                DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(Me, pDoc.Control.Parent.Handle, 61728)
+                Exit For
+            End If
+        Next
+    End Sub
 
     Private Sub docWB_Maximized(sender As Object, e As EventArgs) Handles docWB.Maximized
         ' The type string picks which editor C_Adr.GetAdrTabUserControl builds, and it is stored

@@ -1,5 +1,5 @@
 Imports DorlaVex
-Imports WfpBASECore
+Imports DorlaVex.C_Data
 Imports DevExpress.XtraPrinting
 Imports DevExpress.LookAndFeel
 Imports DevExpress.XtraBars.Commands
