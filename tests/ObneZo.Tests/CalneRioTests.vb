@@ -158,4 +158,22 @@ Public Class CalneRioTests
         Assert.Equal(42, uc.getFocusedID())
     End Sub
 
+    <Fact>
+    Public Sub Address_created_found_changed_and_deleted_is_seen_by_C_Adr()
+        C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME, VORNAME, KURZBEZEICHNUNG, ID_ACL_ORG) VALUES ('4711', 'Fichte', 'Anna', 'AF', 2)")
+        Dim id As Integer = CInt(C_Data.Table("SELECT ID FROM ADR WHERE NUMMER = '4711'").Rows(0)(0))
+        Assert.Equal(2, C_Adr.getAclOrg_ID(id))
+        ' True when another address has the number: the address itself is not counted, a new one (ID 0) finds it.
+        Assert.False(C_Adr.CheckUniqueAdrNummer(id))
+        Assert.True(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
+        Assert.EndsWith(": Fichte Anna (4711 - AF)", C_Adr.getFormCaption(id))
+
+        C_Data.ExecuteSQL("UPDATE ADR SET NAME = 'Tanne' WHERE ID = " & id)
+        Assert.EndsWith(": Tanne Anna (4711 - AF)", C_Adr.getFormCaption(id))
+
+        C_Data.ExecuteSQL("DELETE FROM ADR WHERE ID = " & id)
+        Assert.Equal(0, C_Adr.getAclOrg_ID(id))
+        Assert.False(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
+    End Sub
+
 End Class
