@@ -113,4 +113,5 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxExclamation = Fehler
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
+    ScreenFehler = Fehler
 End Enum
