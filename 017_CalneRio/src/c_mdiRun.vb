@@ -2,7 +2,7 @@
 ''' Opens the work windows inside the MDI work area. Every window is registered in c_mdi.alMDI under
 ''' a key made of form name and record ID, e.g. "F_Adresse" &amp; 42 = "F_Adresse42".
 ''' </summary>
-Partial Public Class c_mdiRun
+Public Class c_mdiRun
     ''' <summary>
     ''' Returns True at once when the exact key is already registered, so re-showing an open record
     ''' never hits a cap. Otherwise it refuses at 10 registered windows in all, or at 5 whose key
@@ -244,6 +244,15 @@ Partial Public Class c_mdiRun
         End If
 
         Return frm
+    End Function
+
+    Public Shared Function RunF_WPF_isOpen(ByRef _ID_WPF As Integer) As Boolean
+        Dim obj As Object = CalbeTra.c_mdi.MDIFormGet("F_Waldpflegevertrag" & _ID_WPF, _ID_WPF)
+        If Not IsNothing(obj) Then
+            LanviVo.C_MssgBox.Meldung("FE-GL-91{" & DorlaVex.C_Data.Table("SELECT NUMMER FROM WPV_KOPF WHERE ID = " & _ID_WPF).Rows(0).Item(0).ToString & "}", LanviVo.ucMssgBoxTyp.Error, "", "")
+            obj.bringtofront()
+        End If
+        Return Not IsNothing(obj)
     End Function
 
     ''' <summary>
