@@ -1,3 +1,33 @@
+#if DX_STANDIN
+// DX_STANDIN: the vendor's HTML renderer is not had; the popup is a borderless window with an HtmlContentControl that shows the template's text.
+namespace DevExpress.XtraEditors {
+    public class HtmlContentPopup : System.ComponentModel.Component {
+        System.Windows.Forms.Form window;
+        public HtmlContentPopup() { }
+        public HtmlContentPopup(System.ComponentModel.IContainer container) { container?.Add(this); }
+        public DevExpress.Utils.Html.HtmlTemplate HtmlTemplate { get; } = new DevExpress.Utils.Html.HtmlTemplate();
+        public object HtmlImages { get; set; }
+        public object DataContext { get; set; }
+        public System.Windows.Forms.Control ContainerControl { get; set; }
+        public DevExpress.Utils.DefaultBoolean HideOnElementClick { get; set; }
+        public DevExpress.Utils.DefaultBoolean UseDirectXPaint { get; set; }
+        /// <summary>Raised by handlers of the shown content; the stand-in knows no elements to hit.</summary>
+        public event System.EventHandler<DevExpress.Utils.Html.DxHtmlElementMouseEventArgs> ElementMouseClick;
+        protected void RaiseElementMouseClick(DevExpress.Utils.Html.DxHtmlElementMouseEventArgs e) { ElementMouseClick?.Invoke(this, e); }
+        /// <summary>Shows the template's text in a borderless window at the given screen bounds.</summary>
+        public void Show(System.Windows.Forms.Control owner, System.Drawing.Rectangle screenBounds) {
+            Hide();
+            var content = new HtmlContentControl { Dock = System.Windows.Forms.DockStyle.Fill };
+            content.HtmlTemplate.Template = HtmlTemplate.Template;
+            window = new System.Windows.Forms.Form { FormBorderStyle = System.Windows.Forms.FormBorderStyle.None, ShowInTaskbar = false, StartPosition = System.Windows.Forms.FormStartPosition.Manual, Bounds = screenBounds };
+            window.Controls.Add(content);
+            window.Deactivate += (s, e) => Hide();
+            window.Show(owner?.FindForm());
+        }
+        public void Hide() { var w = window; window = null; if (w != null) { w.Close(); w.Dispose(); } }
+    }
+}
+#else
 using System;
 using System.Linq.Expressions;
 using System.ComponentModel;
@@ -1537,3 +1567,4 @@ namespace DevExpress.XtraEditors {
 		#endregion WindowShowDialogHelper
 	}
 }
+#endif

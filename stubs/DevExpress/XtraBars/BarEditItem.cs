@@ -11,6 +11,8 @@ namespace DevExpress.XtraBars
         public RepositoryItem Edit { get; set; }
         public int EditWidth { get; set; }
         public event EventHandler EditValueChanged;
+        /// <summary>The stand-in item opens no editor of its own; handlers are kept.</summary>
+        public event EventHandler<ItemCancelEventArgs> ShowingEditor;
         public object EditValue
         {
             get { return editValue; }

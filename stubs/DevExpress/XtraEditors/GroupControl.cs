@@ -13,6 +13,27 @@ namespace DevExpress.XtraEditors
         public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
         public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
+        public event System.EventHandler<DevExpress.XtraBars.Docking2010.BaseButtonEventArgs> CustomButtonClick;
+        readonly System.Collections.Generic.List<Button> headerButtons = new System.Collections.Generic.List<Button>();
+        /// <summary>The header buttons stand at the top right of the box; a click raises CustomButtonClick.</summary>
+        protected override void OnLayout(LayoutEventArgs levent)
+        {
+            base.OnLayout(levent);
+            if (headerButtons.Count != CustomHeaderButtons.Count)
+            {
+                foreach (var b in headerButtons) { Controls.Remove(b); b.Dispose(); }
+                headerButtons.Clear();
+                foreach (var hb in CustomHeaderButtons)
+                {
+                    var b = new Button { AutoSize = true, Text = hb.Properties?.Caption, Tag = hb, Font = new System.Drawing.Font(Font.FontFamily, 7f) };
+                    b.Click += (s, e) => CustomButtonClick?.Invoke(this, new DevExpress.XtraBars.Docking2010.BaseButtonEventArgs((DevExpress.XtraEditors.ButtonPanel.IBaseButton)((Control)s).Tag));
+                    headerButtons.Add(b); Controls.Add(b);
+                }
+            }
+            int x = Width - 4;
+            foreach (var b in headerButtons) { b.Enabled = ((DevExpress.XtraEditors.ButtonPanel.IBaseButton)b.Tag).Properties?.Enabled ?? true; x -= b.Width; b.Location = new System.Drawing.Point(x, 0); b.BringToFront(); }
+        }
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -6,6 +6,16 @@ namespace DevExpress.XtraEditors
     /// <summary>A list box; items, DataSource, DisplayMember and the selection are those of ListBox.</summary>
     public class ListBoxControl : ListBox, System.ComponentModel.ISupportInitialize
     {
+        /// <summary>Owner drawing (DrawMode other than Normal) raises this in place of the list box's own DrawItem.</summary>
+        public new event System.EventHandler<ListBoxDrawItemEventArgs> DrawItem;
+        protected override void OnDrawItem(DrawItemEventArgs e)
+        {
+            if (e.Index < 0 || e.Index >= Items.Count) return;
+            e.DrawBackground();
+            var a = new ListBoxDrawItemEventArgs(e.Graphics, Items[e.Index], e.Bounds, e.Index);
+            DrawItem?.Invoke(this, a);
+            if (!a.Handled) TextRenderer.DrawText(e.Graphics, GetItemText(Items[e.Index]), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.VerticalCenter);
+        }
         public bool IncrementalSearch { get; set; }
         public bool ItemAutoHeight { get; set; }
         public SortOrder SortOrder { get; set; }

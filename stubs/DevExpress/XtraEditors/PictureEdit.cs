@@ -12,6 +12,15 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>Raised when the image changes.</summary>
         public event EventHandler EditValueChanged;
+        /// <summary>Raised before the context menu opens on a right click; Cancel keeps it closed.</summary>
+        public event EventHandler<DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs> PopupMenuShowing;
+        protected override void OnMouseUp(MouseEventArgs e)
+        {
+            base.OnMouseUp(e);
+            if (e.Button != MouseButtons.Right) return;
+            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(ContextMenuStrip, e.Location);
+            PopupMenuShowing?.Invoke(this, a);
+        }
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>

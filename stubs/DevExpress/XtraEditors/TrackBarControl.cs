@@ -13,6 +13,7 @@ namespace DevExpress.XtraEditors
         object editValue;
         public TrackBarControl() { Properties = new RepositoryItemTrackBar(this); editValue = Value; }
         public event EventHandler EditValueChanged;
+        public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemTrackBar Properties { get; private set; }
         /// <summary>A read-only track bar takes no mouse or key input.</summary>

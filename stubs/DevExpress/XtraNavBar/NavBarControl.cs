@@ -32,6 +32,9 @@ namespace DevExpress.XtraNavBar
         public event EventHandler<NavBarGroupEventArgs> GroupExpanded;
         /// <summary>Raised when a link is pressed (links are not drawn by the stand-in).</summary>
         public event EventHandler<NavBarLinkEventArgs> LinkPressed;
+        /// <summary>A drop on the control: the active group, at the end of its links.</summary>
+        public event EventHandler<DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs> NavDragDrop;
+        protected override void OnDragDrop(DragEventArgs e) { base.OnDragDrop(e); NavDragDrop?.Invoke(this, new DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs(e, ActiveGroup, -1)); }
         public void BeginInit() { }
         public void EndInit() { ActiveGroup = activeGroup; }
     }

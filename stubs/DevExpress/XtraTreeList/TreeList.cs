@@ -267,6 +267,27 @@ namespace DevExpress.XtraTreeList
             return !e.Cancel;
         }
 
+        public event EventHandler<NodeEventArgs> AfterCheckNode;
+        public event EventHandler<CheckNodeEventArgs> BeforeCheckNode;
+        public new event EventHandler<BeforeExpandEventArgs> BeforeExpand;
+        /// <summary>Cell drawing, editing-time editors and the context menu are not rebuilt; handlers are kept.</summary>
+        public event EventHandler<CellValueChangedEventArgs> CellValueChanging;
+        public event EventHandler<CustomDrawNodeCellEventArgs> CustomDrawNodeCell;
+        public event EventHandler<GetCustomNodeCellEditEventArgs> CustomNodeCellEditForEditing;
+        public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
+        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (e.Node?.Tag is TreeListNode n) AfterCheckNode?.Invoke(this, new NodeEventArgs(n)); }
+        protected override void OnBeforeCheck(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeCheck(e);
+            if (!(e.Node?.Tag is TreeListNode n) || BeforeCheckNode == null) return;
+            var a = new CheckNodeEventArgs(n); BeforeCheckNode(this, a); if (!a.CanCheck) e.Cancel = true;
+        }
+        protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeExpand(e);
+            if (!(e.Node?.Tag is TreeListNode n) || BeforeExpand == null) return;
+            var a = new BeforeExpandEventArgs(n); BeforeExpand(this, a); if (!a.CanExpand) e.Cancel = true;
+        }
         protected override void OnAfterSelect(TreeViewEventArgs e)
         {
             base.OnAfterSelect(e);

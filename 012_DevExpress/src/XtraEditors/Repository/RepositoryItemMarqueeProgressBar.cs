@@ -1,3 +1,13 @@
+#if DX_STANDIN
+// DX_STANDIN: the settings of a marquee progress bar, kept; the vendor's animation is not had.
+namespace DevExpress.XtraEditors.Repository {
+    public class RepositoryItemMarqueeProgressBar : RepositoryItemProgressBar {
+        public bool Stopped { get; set; }
+        public bool Paused { get; set; }
+        public int MarqueeAnimationSpeed { get; set; } = 100;
+    }
+}
+#else
 namespace DevExpress.XtraEditors.Repository {
     using DevExpress.Utils;
     using DevExpress.Utils.Design;
@@ -125,3 +135,4 @@ namespace DevExpress.XtraEditors.Repository {
         #endregion appearance
     }
 }
+#endif

@@ -1,3 +1,14 @@
+#if DX_STANDIN
+// DX_STANDIN: the settings of a multi-line text editor, kept; the vendor's painters and printing are not had.
+namespace DevExpress.XtraEditors.Repository {
+    public class RepositoryItemMemoEdit : RepositoryItemTextEdit {
+        public bool WordWrap { get; set; } = true;
+        public bool AcceptsTab { get; set; }
+        public bool AcceptsReturn { get; set; } = true;
+        public virtual System.Windows.Forms.ScrollBars ScrollBars { get; set; } = System.Windows.Forms.ScrollBars.Vertical;
+    }
+}
+#else
 using System;
 using System.ComponentModel;
 using System.Security.Permissions;
@@ -206,3 +217,4 @@ namespace DevExpress.XtraEditors.Repository {
         #endregion
     }
 }
+#endif

@@ -14,6 +14,7 @@ namespace DevExpress.XtraBars.Docking
         public int GroupIndex { get; set; } = -1;
         public bool Checked { get; set; }
         public bool Visible { get; set; } = true;
+        public bool Enabled { get; set; } = true;
         public object Tag { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public ImageOptions ImageOptions { get; } = new ImageOptions();

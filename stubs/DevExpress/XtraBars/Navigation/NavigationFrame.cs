@@ -1,4 +1,5 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Navigation.NavigationFrame.
+using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Windows.Forms;
@@ -14,16 +15,24 @@ namespace DevExpress.XtraBars.Navigation
         public DefaultBoolean AllowTransitionAnimation { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
+        public event EventHandler<SelectedPageChangedEventArgs> SelectedPageChanged;
+        public event EventHandler<NavigationPageEventArgs> PageAdded;
+        public event EventHandler<NavigationPageEventArgs> PageRemoved;
 
         public NavigationPageBase SelectedPage
         {
             get { return selected; }
             set
             {
+                var old = selected;
                 selected = value;
                 foreach (Control c in Controls)
                     if (c is NavigationPageBase page) { page.Visible = page == value; if (page == value) page.Dock = DockStyle.Fill; }
+                if (old != value) SelectedPageChanged?.Invoke(this, new SelectedPageChangedEventArgs(old, value));
             }
         }
+        /// <summary>A page control added or removed raises PageAdded or PageRemoved.</summary>
+        protected override void OnControlAdded(ControlEventArgs e) { base.OnControlAdded(e); if (e.Control is NavigationPageBase p) PageAdded?.Invoke(this, new NavigationPageEventArgs(p)); }
+        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); if (e.Control is NavigationPageBase p) PageRemoved?.Invoke(this, new NavigationPageEventArgs(p)); }
     }
 }

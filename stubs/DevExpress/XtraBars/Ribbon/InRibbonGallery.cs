@@ -12,5 +12,13 @@ namespace DevExpress.XtraBars.Ribbon
         public int MinimumColumnCount { get; set; }
         public Size ImageSize { get; set; }
         public Gallery.ItemCheckMode ItemCheckMode { get; set; }
+        public bool AllowFilter { get; set; } = true;
+        public Gallery.ShowScrollBar ShowScrollBar { get; set; }
+        public bool DrawImageBackground { get; set; } = true;
+        public Gallery.GalleryItemAutoSizeMode ItemAutoSizeMode { get; set; }
+        public Size ItemSize { get; set; }
+        public int RowCount { get; set; }
+        public bool ShowItemText { get; set; }
+        public bool ShowGroupCaption { get; set; }
     }
 }

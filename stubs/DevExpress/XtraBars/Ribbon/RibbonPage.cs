@@ -10,5 +10,6 @@ namespace DevExpress.XtraBars.Ribbon
         public string Name { get; set; } = "";
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;
+        public System.Collections.Generic.List<ReduceOperation> ReduceOperations { get; } = new System.Collections.Generic.List<ReduceOperation>();
     }
 }

@@ -5,5 +5,7 @@ namespace DevExpress.XtraEditors.ButtonPanel
     {
         string Caption { get; set; }
         DevExpress.Utils.ImageOptions ImageOptions { get; }
+        bool Enabled { get; set; }
+        object Tag { get; set; }
     }
 }

@@ -28,6 +28,21 @@ namespace DevExpress.XtraEditors.Repository
         public event EventHandler EditValueChanged;
         internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
+        public event System.Windows.Forms.KeyEventHandler KeyDown;
+        public event System.Windows.Forms.KeyEventHandler KeyUp;
+        public event System.Windows.Forms.KeyPressEventHandler KeyPress;
+        public event EventHandler DoubleClick;
+        public event CancelEventHandler Validating;
+        public event EventHandler<DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs> QueryProcessKey;
+        /// <summary>Hands an in-place editor's key, double-click and validating events on to these settings' events.</summary>
+        internal void Attach(System.Windows.Forms.Control editor)
+        {
+            editor.KeyDown += (s, e) => { QueryProcessKey?.Invoke(s, new DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs(e.KeyData)); KeyDown?.Invoke(s, e); };
+            editor.KeyUp += (s, e) => KeyUp?.Invoke(s, e);
+            editor.KeyPress += (s, e) => KeyPress?.Invoke(s, e);
+            editor.DoubleClick += (s, e) => DoubleClick?.Invoke(s, e);
+            editor.Validating += (s, e) => Validating?.Invoke(s, e);
+        }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
         /// <summary>An editor for these settings' kind of value (a text editor here).</summary>
         public virtual BaseEdit CreateEditor() { return new TextEdit(); }

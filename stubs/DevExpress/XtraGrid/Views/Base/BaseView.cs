@@ -26,6 +26,12 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;
         protected internal void RaiseKeyDown(System.Windows.Forms.KeyEventArgs e) { KeyDown?.Invoke(this, e); }
+        public event System.Windows.Forms.MouseEventHandler MouseDown;
+        public event System.Windows.Forms.MouseEventHandler MouseMove;
+        public event System.Windows.Forms.KeyEventHandler KeyUp;
+        protected internal void RaiseMouseDown(System.Windows.Forms.MouseEventArgs e) { MouseDown?.Invoke(this, e); }
+        protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
+        protected internal void RaiseKeyUp(System.Windows.Forms.KeyEventArgs e) { KeyUp?.Invoke(this, e); }
         public event EventHandler Click;
         protected internal void RaiseClick(EventArgs e) { Click?.Invoke(this, e); }
         /// <summary>Raised when the grid's data source (or the view's grid) changes.</summary>

@@ -113,9 +113,28 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             if (column == null) return "";
             var value = GetRowCellValue(rowHandle, column);
-            if (column.ColumnEdit != null && column.DisplayFormat.FormatType == DevExpress.Utils.FormatType.None)
-                return column.ColumnEdit.GetDisplayText(value);
-            return column.DisplayFormat.GetDisplayText(value);
+            string text = column.ColumnEdit != null && column.DisplayFormat.FormatType == DevExpress.Utils.FormatType.None
+                ? column.ColumnEdit.GetDisplayText(value) : column.DisplayFormat.GetDisplayText(value);
+            if (CustomColumnDisplayText == null) return text;
+            var e = new CustomColumnDisplayTextEventArgs(column, value, text, rowHandle);
+            CustomColumnDisplayText(this, e);
+            return e.DisplayText;
+        }
+        public event EventHandler<CustomColumnDisplayTextEventArgs> CustomColumnDisplayText;
+        /// <summary>Sorting, unbound data, dragging and column widths are the renderer's part here; handlers are kept.</summary>
+        public event EventHandler<CustomColumnSortEventArgs> CustomColumnSort;
+        public event EventHandler<CustomColumnDataEventArgs> CustomUnboundColumnData;
+        public event EventHandler<DragObjectStartEventArgs> DragObjectStart;
+        public event EventHandler<ColumnEventArgs> ColumnWidthChanged;
+        public event EventHandler<CustomDrawEventArgs> CustomDrawEmptyForeground;
+        public event EventHandler<FocusedColumnChangedEventArgs> FocusedColumnChanged;
+        /// <summary>Raised by the grid's cell editor before it writes its value.</summary>
+        public event EventHandler<DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs> ValidatingEditor;
+        internal DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs RaiseValidatingEditor(object value)
+        {
+            var e = new DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs(value);
+            ValidatingEditor?.Invoke(this, e);
+            return e;
         }
         /// <summary>The view as text: the visible columns' captions, then one line a row of their display texts.</summary>
         public List<string> GetTextLines(string separator)
@@ -230,7 +249,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>The selection is the focused row (one row, when there are rows); GridView adds multi-select.</summary>
         public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
         public virtual int[] GetSelectedRows() { return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0]; }
-        public GridColumn FocusedColumn { get; set; }
+        GridColumn focusedColumn;
+        public GridColumn FocusedColumn { get { return focusedColumn; } set { var old = focusedColumn; focusedColumn = value; if (old != value) FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(old, value)); } }
 
         public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }
         public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }

@@ -71,6 +71,15 @@ namespace DevExpress.XtraGrid.Views.Grid
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
+        public event EventHandler<RowCellClickEventArgs> RowCellClick;
+        internal void RaiseRowCellClick(RowCellClickEventArgs e) { RowCellClick?.Invoke(this, e); }
+        /// <summary>Merging, previews, detail rows and the customization form are not rebuilt; handlers are kept.</summary>
+        public event EventHandler<CellMergeEventArgs> CellMerge;
+        public event EventHandler<RowObjectCustomDrawEventArgs> CustomDrawRowPreview;
+        public event EventHandler<RowHeightEventArgs> MeasurePreviewHeight;
+        public event EventHandler<CustomMasterRowEventArgs> MasterRowExpanded;
+        public event EventHandler<MasterRowCanExpandEventArgs> MasterRowExpanding;
+        public event EventHandler HideCustomizationForm;
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }

@@ -19,6 +19,10 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         /// <summary>Docks a floating document back into the view's group.</summary>
         public void DockTo(StackGroup group) { IsFloating = false; }
         public DocumentProperties Properties { get; } = new DocumentProperties();
+        public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
+        /// <summary>Raised by RaiseCustomButtonClick for one of CustomHeaderButtons.</summary>
+        public event System.EventHandler<ButtonEventArgs> CustomButtonClick;
+        public void RaiseCustomButtonClick(IButton button) { CustomButtonClick?.Invoke(this, new ButtonEventArgs(button)); }
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;
         internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }

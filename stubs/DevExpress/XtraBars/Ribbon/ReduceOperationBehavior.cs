@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.ReduceOperationBehavior.
+namespace DevExpress.XtraBars.Ribbon
+{
+    public enum ReduceOperationBehavior { Default, Single, UntilAvailable }
+}

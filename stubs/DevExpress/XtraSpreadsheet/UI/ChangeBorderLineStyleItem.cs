@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.ChangeBorderLineStyleItem.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class ChangeBorderLineStyleItem : DevExpress.XtraBars.BarButtonItem
+    {
+    }
+}

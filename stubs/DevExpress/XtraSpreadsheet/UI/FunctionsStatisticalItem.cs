@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.FunctionsStatisticalItem.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class FunctionsStatisticalItem : DevExpress.XtraBars.BarSubItem
+    {
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.FunctionsWebItem.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class FunctionsWebItem : DevExpress.XtraBars.BarSubItem
+    {
+    }
+}

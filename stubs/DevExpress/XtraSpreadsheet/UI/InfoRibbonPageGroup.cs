@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.InfoRibbonPageGroup.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class InfoRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}

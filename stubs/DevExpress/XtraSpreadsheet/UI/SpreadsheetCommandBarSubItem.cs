@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.SpreadsheetCommandBarSubItem.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class SpreadsheetCommandBarSubItem : DevExpress.XtraBars.BarSubItem
+    {
+        public string CommandName { get; set; } = "";
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.WindowRibbonPageGroup.
+namespace DevExpress.XtraSpreadsheet.UI
+{
+    public class WindowRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraTreeList.BeforeExpandEventArgs.
+
+namespace DevExpress.XtraTreeList
+{
+    public class BeforeExpandEventArgs : NodeEventArgs
+    {
+        public BeforeExpandEventArgs(DevExpress.XtraTreeList.Nodes.TreeListNode node) : base(node) { }
+        public bool CanExpand { get; set; } = true;
+    }
+}
