@@ -6,6 +6,13 @@ namespace DevExpress.XtraEditors {
         public DevExpress.Utils.AppearanceObject Appearance { get; private set; }
         public DevExpress.Utils.Html.HtmlTemplate HtmlTemplate { get; private set; }
         public object HtmlImages { get; set; }
+        public bool AllowContentSelection { get; set; }
+        /// <summary>Text selection is the renderer's part: nothing is selected.</summary>
+        public string SelectedText { get { return ""; } }
+        public event System.EventHandler SelectedTextChanged;
+        /// <summary>A click raises ElementMouseClick with the template's root element (the stand-in knows no nested elements).</summary>
+        public event System.EventHandler<DevExpress.Utils.Html.DxHtmlElementMouseEventArgs> ElementMouseClick;
+        protected override void OnMouseClick(System.Windows.Forms.MouseEventArgs e) { base.OnMouseClick(e); ElementMouseClick?.Invoke(this, new DevExpress.Utils.Html.DxHtmlElementMouseEventArgs(new DevExpress.Utils.Html.DxHtmlElementBase(""))); }
         protected override void OnPaint(System.Windows.Forms.PaintEventArgs e) {
             base.OnPaint(e);
             string text = System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(HtmlTemplate.Template ?? "", "<[^>]+>", " "));

@@ -1,3 +1,21 @@
+#if DX_STANDIN
+// DX_STANDIN: the vendor's animated wait indicator is not had; the panel shows its caption and description.
+namespace DevExpress.XtraWaitForm {
+    public class ProgressPanel : System.Windows.Forms.Panel {
+        string caption = "", description = "";
+        public string Caption { get { return caption; } set { caption = value ?? ""; Invalidate(); } }
+        public string Description { get { return description; } set { description = value ?? ""; Invalidate(); } }
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.AppearanceObject AppearanceDescription { get; } = new DevExpress.Utils.AppearanceObject();
+        public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        protected override void OnPaint(System.Windows.Forms.PaintEventArgs e) {
+            base.OnPaint(e);
+            System.Windows.Forms.TextRenderer.DrawText(e.Graphics, caption + System.Environment.NewLine + description, Font, ClientRectangle, ForeColor, System.Windows.Forms.TextFormatFlags.VerticalCenter | System.Windows.Forms.TextFormatFlags.WordBreak);
+        }
+    }
+}
+#else
 using DevExpress.Accessibility;
 using DevExpress.Data;
 using DevExpress.Data.Utils;
@@ -806,3 +824,4 @@ namespace DevExpress.XtraWaitForm {
         }
     }
 }
+#endif

@@ -14,6 +14,8 @@ namespace DevExpress.XtraBars
         public bool Down { get { return down; } set { if (down == value) return; down = value; DownChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
         bool down;
         public event ItemClickEventHandler DownChanged;
+        /// <summary>Links in the caption are not drawn; handlers are kept.</summary>
+        public event EventHandler<DevExpress.Utils.HyperlinkClickEventArgs> HyperlinkClick;
         public BarButtonItem() { }
         /// <summary>An item with a caption, added to the manager's items.</summary>
         public BarButtonItem(BarManager manager, string caption) { Caption = caption; if (manager != null) manager.Items.Add(this); }

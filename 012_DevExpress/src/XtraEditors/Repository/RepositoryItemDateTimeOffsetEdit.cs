@@ -1,3 +1,10 @@
+#if DX_STANDIN
+// DX_STANDIN: the settings of a date-time-offset editor are those of a date editor here.
+namespace DevExpress.XtraEditors.Repository {
+    public class RepositoryItemDateTimeOffsetEdit : RepositoryItemDateEdit {
+    }
+}
+#else
 #nullable disable
 namespace DevExpress.XtraEditors.Repository
 {
@@ -242,3 +249,4 @@ namespace DevExpress.XtraEditors.Repository
         }
     }
 }
+#endif

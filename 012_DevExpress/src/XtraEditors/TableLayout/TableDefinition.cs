@@ -1,5 +1,9 @@
 namespace DevExpress.XtraEditors.TableLayout {
+#if !DX_STANDIN
     using DevExpress.Utils.Controls;
+#else
+    using DevExpress.Utils;
+#endif
     using DevExpress.Utils.Serializing;
     using System;
     using System.ComponentModel;
@@ -81,9 +85,11 @@ namespace DevExpress.XtraEditors.TableLayout {
             return Clone();
         }
         #endregion
+#if !DX_STANDIN
         public override string ToString() {
             return OptionsHelper.GetObjectText(this);
         }
+#endif
     }
 
     public class TableColumnDefinition : BaseTableDefinition {
@@ -176,6 +182,7 @@ namespace DevExpress.XtraEditors.TableLayout {
         }
     }
 
+#if !DX_STANDIN
     [
     TypeConverter(typeof(DevExpress.Utils.Design.UniversalCollectionTypeConverter)),
     RefreshProperties(RefreshProperties.All),
@@ -199,4 +206,5 @@ namespace DevExpress.XtraEditors.TableLayout {
     ]
     public class TableSpanCollection : TableDefinitionCollection<TableSpan> {
     }
+#endif
 }

@@ -1,5 +1,9 @@
 namespace DevExpress.XtraEditors.TableLayout {
+#if !DX_STANDIN
     using DevExpress.Utils.Controls;
+#else
+    using DevExpress.Utils;
+#endif
     using DevExpress.Utils.Serializing;
     using System;
     using System.ComponentModel;
@@ -80,8 +84,10 @@ namespace DevExpress.XtraEditors.TableLayout {
             unitTypeCore = defaultUnitType;
             unitValueCore = defaultUnitValue;
         }
+#if !DX_STANDIN
         public override string ToString() {
             return OptionsHelper.GetObjectText(this);
         }
+#endif
     }
 }

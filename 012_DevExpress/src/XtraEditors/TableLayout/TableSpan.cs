@@ -1,5 +1,9 @@
 namespace DevExpress.XtraEditors.TableLayout {
+#if !DX_STANDIN
     using DevExpress.Utils.Controls;
+#else
+    using DevExpress.Utils;
+#endif
     using System;
     using System.ComponentModel;
 
@@ -62,9 +66,11 @@ namespace DevExpress.XtraEditors.TableLayout {
         protected void RaisePropertyChanged(string propertyName) {
             if(PropertyChanged != null) PropertyChanged(this, new PropertyChangedEventArgs(propertyName));
         }
+#if !DX_STANDIN
         public override string ToString() {
             return OptionsHelper.GetObjectText(this);
         }
+#endif
         #region ICloneable Members
         public object Clone() {
             TableSpan span = new TableSpan();

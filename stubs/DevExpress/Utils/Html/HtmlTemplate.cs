@@ -9,6 +9,7 @@ namespace DevExpress.Utils.Html
     {
         public string Template { get; set; } = "";
         public string Styles { get; set; } = "";
+        public void Set(string template, string styles) { Template = template ?? ""; Styles = styles ?? ""; }
         public void Assign(HtmlTemplate source)
         {
             if (source == null) return;

@@ -5,6 +5,7 @@ namespace DevExpress.XtraBars.Docking2010.Views
     public class BaseDocument : System.ComponentModel.Component
     {
         public System.Windows.Forms.Control Control { get; set; }
+        public System.Windows.Forms.Form Form => Control as System.Windows.Forms.Form;
         public string Caption { get; set; }
         public string ControlName { get; set; }
     }

@@ -5,6 +5,8 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
 {
     public class BandedGridView : DevExpress.XtraGrid.Views.Grid.GridView
     {
+        /// <summary>Bands are not resized by the stand-in; handlers are kept.</summary>
+        public event System.EventHandler<BandEventArgs> BandWidthChanged;
         public BandedGridView() { }
         public BandedGridView(GridControl grid) : base(grid) { }
         protected override GridColumnCollection CreateColumnCollection() { return new BandedGridColumnCollection(this); }

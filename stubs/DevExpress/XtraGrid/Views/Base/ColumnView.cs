@@ -20,6 +20,8 @@ namespace DevExpress.XtraGrid.Views.Base
         protected virtual GridColumnCollection CreateColumnCollection() { return new GridColumnCollection(this); }
 
         public GridColumnCollection Columns { get; private set; }
+        /// <summary>The sort columns; a new GridColumnSortInfo sorts its column.</summary>
+        public List<DevExpress.XtraGrid.Columns.GridColumnSortInfo> SortInfo { get; } = new List<DevExpress.XtraGrid.Columns.GridColumnSortInfo>();
         public ViewFilter ActiveFilter { get; private set; }
         public virtual GridColumn CreateColumn() { return new GridColumn(); }
 

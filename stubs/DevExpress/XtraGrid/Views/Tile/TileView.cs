@@ -1,9 +1,52 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Tile.TileView.
 using System;
+using System.Collections.Generic;
+using DevExpress.Utils;
+using DevExpress.XtraEditors.TableLayout;
 
 namespace DevExpress.XtraGrid.Views.Tile
 {
+    /// <summary>A view that shows each row as a tile of its template; the stand-in grid shows the rows as lines. A click on
+    /// a row raises ItemClick (ItemDoubleClick, ItemRightClick) with the tile of the focused row.</summary>
     public class TileView : DevExpress.XtraGrid.Views.Base.ColumnView
     {
+        public TileView()
+        {
+            Click += (s, e) => ItemClick?.Invoke(this, new TileViewItemClickEventArgs(FocusedTile()));
+            DoubleClick += (s, e) => ItemDoubleClick?.Invoke(this, new TileViewItemClickEventArgs(FocusedTile()));
+            MouseUp += (s, e) => { if (e.Button == System.Windows.Forms.MouseButtons.Right) ItemRightClick?.Invoke(this, new TileViewItemClickEventArgs(FocusedTile())); };
+        }
+        TileViewItem FocusedTile()
+        {
+            var item = new TileViewItem(FocusedRowHandle, null);
+            item.Elements.AddRange(TileTemplate);
+            ItemCustomize?.Invoke(this, new TileViewItemCustomizeEventArgs(item));
+            return item;
+        }
+        public TileViewOptionsTiles OptionsTiles { get; } = new TileViewOptionsTiles();
+        public TileViewOptionsKanban OptionsKanban { get; } = new TileViewOptionsKanban();
+        public TileViewOptionsList OptionsList { get; } = new TileViewOptionsList();
+        public TileViewOptionsDragDrop OptionsDragDrop { get; } = new TileViewOptionsDragDrop();
+        public DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior OptionsBehavior { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior();
+        public DevExpress.XtraGrid.Views.Grid.GridOptionsFind OptionsFind { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsFind();
+        public TileViewColumns ColumnSet { get; } = new TileViewColumns();
+        public TileViewAppearances Appearance { get; } = new TileViewAppearances();
+        public List<TableRowDefinition> TileRows { get; } = new List<TableRowDefinition>();
+        public List<TableColumnDefinition> TileColumns { get; } = new List<TableColumnDefinition>();
+        public List<TableSpan> TileSpans { get; } = new List<TableSpan>();
+        public List<TileViewItemElement> TileTemplate { get; } = new List<TileViewItemElement>();
+        public List<ItemTemplate> Templates { get; } = new List<ItemTemplate>();
+        public ContextItemCollection ContextButtons { get; } = new ContextItemCollection();
+        public ContextButtonOptions ContextButtonOptions { get; } = new ContextButtonOptions();
+        public System.Drawing.Color FocusBorderColor { get; set; }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public event EventHandler<TileViewItemClickEventArgs> ItemClick;
+        public event EventHandler<TileViewItemClickEventArgs> ItemDoubleClick;
+        public event EventHandler<TileViewItemClickEventArgs> ItemRightClick;
+        public event EventHandler<TileViewItemCustomizeEventArgs> ItemCustomize;
+        /// <summary>Context buttons and item templates are not drawn; handlers are kept.</summary>
+        public event EventHandler<ContextItemClickEventArgs> ContextButtonClick;
+        public event EventHandler<TileViewContextButtonCustomizeEventArgs> ContextButtonCustomize;
+        public event EventHandler<TileViewCustomItemTemplateEventArgs> CustomItemTemplate;
     }
 }

@@ -21,6 +21,13 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         /// <summary>The group documents are docked to: the root container.</summary>
         public StackGroup DocumentGroup { get { return RootContainer; } }
         public event EventHandler<QueryControlEventArgs> QueryControl;
+        /// <summary>Documents are not dragged, floated or docked by the stand-in; handlers are kept.</summary>
+        public event EventHandler<DocumentCancelEventArgs> BeginDocking;
+        public event EventHandler<DocumentCancelEventArgs> BeginFloating;
+        public event EventHandler BeginDragging;
+        public event EventHandler<DocumentEventArgs> Floating;
+        public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
+        public event EventHandler<QueryControlEventArgs> QueryMaximizedControl;
         public event EventHandler<DeferredControlLoadEventArgs> ControlShown;
 
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }

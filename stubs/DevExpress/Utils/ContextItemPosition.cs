@@ -1,0 +1,6 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.ContextItemPosition.
+
+namespace DevExpress.Utils
+{
+    public enum ContextItemPosition { Default, Near, Center, Far }
+}

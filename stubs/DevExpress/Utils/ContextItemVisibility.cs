@@ -1,0 +1,6 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.ContextItemVisibility.
+
+namespace DevExpress.Utils
+{
+    public enum ContextItemVisibility { Auto, Visible, Hidden }
+}

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.Utils.SimpleContextButton.
+
+namespace DevExpress.Utils
+{
+    public class SimpleContextButton : ContextItem
+    {
+    }
+}

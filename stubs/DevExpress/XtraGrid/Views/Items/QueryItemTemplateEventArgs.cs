@@ -1,0 +1,14 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Items.QueryItemTemplateEventArgs.
+using System;
+
+namespace DevExpress.XtraGrid.Views.Items
+{
+    /// <summary>Asks for the HTML template of a row's item.</summary>
+    public class QueryItemTemplateEventArgs : EventArgs
+    {
+        public QueryItemTemplateEventArgs(int rowHandle, object row, DevExpress.Utils.Html.HtmlTemplate template) { RowHandle = rowHandle; Row = row; Template = template; }
+        public int RowHandle { get; }
+        public object Row { get; }
+        public DevExpress.Utils.Html.HtmlTemplate Template { get; }
+    }
+}
