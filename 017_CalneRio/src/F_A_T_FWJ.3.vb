@@ -140,7 +140,7 @@ Partial Public Class F_A_T_FWJ
         Dim pSelID As Integer
         ' On edit, pSelID is the row being saved. It stays 0 when no data row is focused.
         If gvFWJ.FocusedRowHandle >= 0 Then
-            pSelID = gvFWJ.GetDataRow(gvFWJ.FocusedRowHandle)("ID").ToString
+            pSelID = Nz(gvFWJ.GetDataRow(gvFWJ.FocusedRowHandle)("ID").ToString)
         End If
 
         If Not RequiredCheckDX("", gcForstWJ) Then
@@ -263,7 +263,7 @@ Partial Public Class F_A_T_FWJ
         ' An enabled save button means unsaved input. If it is still enabled after the save, the
         ' save was refused, and the form stays open.
         If bbiSpeichern.Enabled Then
-            Select Case C_MsgboxMeldung.Show("SI-GL-22")
+            Select Case SaveQuestion()
                 Case MsgBoxResult.Yes
                     bbiSpeichern.PerformClick()
                     If bbiSpeichern.Enabled Then
