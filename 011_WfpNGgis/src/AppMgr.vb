@@ -232,6 +232,8 @@ Friend Class AppMgr
             ' These shared values are set only after a working connection exists.
             MelriTo.C_SharedData.ID_ACL = ID_ACL
             MelriTo.C_SharedData.ID_User = ID_User
+            ' The list generators that 017's forms use (027 JaldeRio) open their own connection to the same database.
+            JaldeRio.C_ObneZoGenDLL.SetConnectionString = WfpDAL.C_ConnStr.ConnStr
 
             Dim _Table As DataTable
 

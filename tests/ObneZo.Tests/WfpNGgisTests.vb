@@ -86,4 +86,69 @@ Public Class WfpNGgisTests
         Assert.True(r.Item2 >= 1, "F_Main did not show")
         Assert.False(File.Exists(_log), "a message was shown")
     End Sub
+
+    <Fact>
+    Public Sub ContractTile_AnswersWithTheLicenceMessage_AndTheContractOfThePositionOpens()
+        ' A forest site on the position, a contract whose plan names that site: the contract the tile leads to.
+        Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'77', N'HUBER', N'Huber', N'Huber Wald')")
+        Exec("INSERT INTO GEO_POSITION (GEO) VALUES (NULL)")
+        Exec("INSERT INTO T_QUASATOR (KURZ, ID_ADR_WB) VALUES (N'Q1', 1)")
+        Exec("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-9', 1)")
+        Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF) VALUES (1)")
+        Exec("INSERT INTO WPV_PLAN_T_QUASATOR (ID_WPV_PLAN, ID_T_QUASATOR) VALUES (1, 1)")
+        ' Another owner's contract, on no site of the position.
+        Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'78', N'MEIER', N'Meier', N'Meier Forst')")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-10', 2)")
+        ' The user (of the central organisation, level 0) may write contracts.
+        Exec("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'WALDPFLEGEVERTRAGE', 1, 1)")
+        Exec("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'WALDPFLEGEVERTRAGE', 1, 1)")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", _log)
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr)
+        Dim user As Integer = LanviVo.C_SharedData.ID_User, acl As Integer = LanviVo.C_SharedData.ID_ACL
+        Try
+            LanviVo.C_SharedData.ID_User = 1
+            LanviVo.C_SharedData.ID_ACL = 1
+            LanviVo.C_SharedData.LizenzFill()
+            JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+
+            ' The tile, clicked as a user would: without a licence key it shows the licence message and stays open.
+            Dim action As String
+            Using f As New WfpNGgis.F_Main()
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        CType(f.Controls.Find("tiWPV", True).Single(), Windows.Forms.Button).PerformClick()
+                        f.Close()
+                    End Sub))
+                action = f.Run("1", "", "")
+            End Using
+            Assert.Null(action)
+            Dim afterTile As String = File.ReadAllText(_log)
+            Assert.Contains("FE-GL-95", afterTile)
+
+            ' What the tile starts (AppMgr's "WPV" case): the contract found from the position opens.
+            Dim shown As String = Nothing
+            Dim t As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   Dim w = Windows.Forms.Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault()
+                                   If w Is Nothing OrElse Not w.Visible Then Exit Sub
+                                   t.Stop()
+                                   shown = w.Text
+                                   w.Close()
+                               End Sub
+            t.Start()
+            Dim appMgr As Type = GetType(WfpNGgis.F_Main).Assembly.GetType("WfpNGgis.AppMgr")
+            appMgr.GetMethod("RunWPV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {"1", ""})
+            t.Dispose()
+            Assert.NotNull(shown)
+            Assert.Contains("(77 - Huber Wald)", shown)
+            Assert.Equal(afterTile, File.ReadAllText(_log))
+        Finally
+            LanviVo.C_SharedData.ID_User = user
+            LanviVo.C_SharedData.ID_ACL = acl
+            DorlaVex.C_Data.CloseConnection()
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+    End Sub
 End Class
