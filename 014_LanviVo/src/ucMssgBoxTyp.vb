@@ -114,4 +114,17 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
     ScreenFehler = Fehler
+    ''' <summary>
+    ''' Names the contract, offer and import forms pass.
+    ''' </summary>
+    ERROR_ = Fehler
+    YES_NO_QUESTION = Sicher
+    ucError = Fehler
+    ucMssgBoxTyp_Error = Fehler
+    ucMssgBoxTyp_Information = Info
+    ucMssgBoxTyp_YesNo = Sicher
+    OkAbbrechen = Fehler
+    TypError = Fehler
+    TypYesNo = Sicher
+    TypInformation = Info
 End Enum

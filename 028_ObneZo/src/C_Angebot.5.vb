@@ -9,6 +9,13 @@ Imports System.IO
 
 Partial Public Class C_Angebot
 
+    Public Enum ReportTyp
+        Probedruck = 1
+        Ausdruck = 2
+        Storno = 3
+        Preview = 4
+    End Enum
+
     Public Shared Function ReportAktualize(ByVal parentFrm As Form, ByVal ID_ANGEBOT_Kopf As Int32, ByVal rTyp As ReportTyp, ByVal strRepTemplatePath As String) As String
         Dim strReturn As String = ""
         '########### 10.1.2024 Laden des Path von Screenbereinigung bei Windows Temp

@@ -132,4 +132,117 @@ Partial Public Class ucAngebotAbschlag_edit
         DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(ParentForm, CType(CType(Parent, DevExpress.XtraBars.Docking2010.Views.Widget.WidgetContainer).Document, DevExpress.XtraBars.Docking2010.Views.BaseDocument).Control.Parent.Handle, 61728)
     End Sub
 
+    ''' <summary>
+    ''' Loads the offer's deductions as ucAbschlag_edit.Run does for an invoice. pEdit opens the
+    ''' control directly in edit mode without reloading the grid.
+    ''' </summary>
+    Public Sub Run(ByVal pIdAngebotKopf As Integer, ByVal pReadOnly As Boolean, ByVal pEdit As Boolean)
+        IdAngebotKopf = pIdAngebotKopf
+        bolReadOnly = pReadOnly
+        _bolChange = False
+        C_Loc.LoadFormStrings(Me, True)
+        colSTATISTIK.ColumnEdit = C_GridDX.FormatLookUpEdit(DorlaVex.C_Data.Table("SELECT ID,LANG FROM T_ABSCHLAG_TYP"))
+        AddHandler CType(colSTATISTIK.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit).KeyDown, AddressOf UniHelp
+        colMwst.ColumnEdit = C_GridDX.FormatLookUpEdit(DorlaVex.C_Data.Table("SELECT ID,KURZ FROM T_MWST ORDER BY LDNR"))
+        AddHandler CType(colMwst.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit).KeyDown, AddressOf UniHelp
+        colBEZEICHNUNG.ColumnEdit = C_GridDX.FormatColText(250)
+        colWERT.ColumnEdit = C_GridDX.FormatColNum("-###,##0.00")
+        colBASISWERT_VON.ColumnEdit = C_GridDX.FormatColNum("-#,###,##0.000")
+        AddHandler CType(colBASISWERT_VON.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit).Validating, AddressOf valid_MengeAll
+        colBASISWERT_BIS.ColumnEdit = C_GridDX.FormatColNum("-#,###,##0.000")
+        AddHandler CType(colBASISWERT_BIS.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit).Validating, AddressOf valid_MengeAll
+        ' strID_T_MWST lists the VAT rates of the offer's wood lines, e.g. "3,7"; empty when read-only.
+        strID_T_MWST = ""
+        If Not bolReadOnly Then
+            Dim dtHolzMwst As DataTable = DorlaVex.C_Data.Table("SELECT ID_T_MWST FROM ANGEBOT_HOLZ WHERE ID_T_MWST IS NOT NULL AND ID_ANGEBOT_KOPF = " & IdAngebotKopf & " GROUP BY ID_T_MWST")
+            For i As Integer = 0 To dtHolzMwst.Rows.Count - 1
+                strID_T_MWST = strID_T_MWST & IIf(strID_T_MWST = "", "", ",") & dtHolzMwst.Rows(i)(0)
+            Next
+        End If
+        colErr.Clear()
+        Dim dtAbschlagDef As DataTable = DorlaVex.C_Data.Table("SELECT ID,(CASE WHEN (MENGE_AUS = 'SUMME' AND IST_PROZENT = 1) OR IST_BRUTTO_CALC=1 THEN 1 ELSE 0 END) AS IST_BRUTTO_CALC,IST_SELEKTION,IST_BEZUGSZEILE,IST_SKONTO,IST_MWST FROM T_ABSCHLAG_TYP")
+        For j As Integer = 0 To dtAbschlagDef.Rows.Count - 1
+            colErr.Add(New Object() {dtAbschlagDef.Rows(j)("IST_BRUTTO_CALC"), dtAbschlagDef.Rows(j)("IST_SELEKTION"), dtAbschlagDef.Rows(j)("IST_BEZUGSZEILE"), dtAbschlagDef.Rows(j)("IST_SKONTO"), dtAbschlagDef.Rows(j)("IST_MWST")}, dtAbschlagDef.Rows(j)("ID").ToString, Nothing, Nothing)
+        Next
+        ' The templates are chosen by the address category type, as for invoices: "ABSCHLAG_" plus TYP.
+        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM ANGEBOT_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = ANGEBOT_KOPF.ID_T_KAT_ADRESS WHERE ANGEBOT_KOPF.ID = " & IdAngebotKopf)
+        strRelation = "ABSCHLAG_" & If(dtTyp.Rows.Count = 0, "", dtTyp.Rows(0)(0).ToString)
+        If Not pEdit Then
+            InitModelle()
+            RefreshGrid()
+        End If
+        EnableButtons(Not pEdit)
+    End Sub
+
+    ''' <summary>
+    ''' Value True is view mode and False is edit mode.
+    ''' </summary>
+    Private Sub EnableButtons(ByVal Value As Boolean)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, grcoMain)
+        gvMain.OptionsBehavior.Editable = Not Value
+        sbAdd.Visible = Not Value
+        sbDelete.Visible = Not Value
+        bbiBearbeiten.Enabled = Not bolReadOnly And Value
+        bbiSpeichern.Enabled = Not Value
+        bbiAbbrechen.Enabled = Not Value
+        bbiModelle.Enabled = Not bolReadOnly And Value
+        bsiModelle.Enabled = Not bolReadOnly And Value
+        bbiClose.Enabled = Value
+    End Sub
+
+    Private Sub bbiBearbeiten_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
+        EnableButtons(False)
+    End Sub
+
+    Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
+        gvMain.CloseEditor()
+        ' bolSave marks the missing required cells in gvMain_CustomDrawCell while the check fails.
+        bolSave = True
+        For i As Integer = 0 To gvMain.RowCount - 1
+            Dim dtRow As DataRow = gvMain.GetDataRow(gvMain.GetRowHandle(i))
+            Dim strTyp As String = dtRow("ID_T_ABSCHLAG_TYP").ToString
+            If strTyp = "" Or dtRow("BEZEICHNUNG").ToString = "" Or (dtRow("WERT").ToString = "" AndAlso TypAllows(strTyp, 0)) Then
+                LanviVo.C_MssgBox.Meldung("FE-GL-10", LanviVo.ucMssgBoxTyp.Ok, "", "")
+                gcMain.Refresh()
+                Exit Sub
+            End If
+        Next
+        bolSave = False
+        ' Stored IDs are reused in ascending order for the grid rows; the rest are deleted.
+        Dim idList As New ArrayList
+        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = " & IdAngebotKopf & " ORDER BY ID")
+        For i As Integer = 0 To dt.Rows.Count - 1
+            idList.Add(dt.Rows(i)("ID"))
+        Next
+        For i As Integer = 0 To gvMain.RowCount - 1
+            Dim tmpID As Integer = 0
+            If idList.Count <> 0 Then
+                tmpID = idList(0)
+                idList.RemoveAt(0)
+            End If
+            Dim dtRow As DataRow = gvMain.GetDataRow(gvMain.GetRowHandle(i))
+            LanviVo.C_Layout.ExecuteFormatSQL("ANGEBOT_ABSCHLAG", "ID", tmpID,
+            New Object(,) {{"ID_ANGEBOT_KOPF", IdAngebotKopf}, {"ID_T_ABSCHLAG_TYP", dtRow("ID_T_ABSCHLAG_TYP")}, {"ID_T_ABSCHLAG", dtRow("ID_T_ABSCHLAG")}, {"LINE", dtRow("LINE")}, {"BEZEICHNUNG", dtRow("BEZEICHNUNG")}, {"WERT", dtRow("WERT")}, {"WERT_LINE", dtRow("WERT_LINE")}, {"SUBSET_DEF", dtRow("SUBSET_DEF")}, {"MWST_WIE_HOLZ", IIf(Not IsDBNull(dtRow("MWST_WIE_HOLZ")) AndAlso dtRow("MWST_WIE_HOLZ"), 1, 0)}, {"ID_T_MWST", dtRow("ID_T_MWST")},
+            {"SKONTO", IIf(Not IsDBNull(dtRow("SKONTO")) AndAlso dtRow("SKONTO"), 1, 0)},
+            {"WHEN_0_UNTERDRUCK", IIf(Not IsDBNull(dtRow("WHEN_0_UNTERDRUCK")) AndAlso dtRow("WHEN_0_UNTERDRUCK"), 1, 0)},
+            {"BASISWERT_VON", dtRow("BASISWERT_VON")}, {"BASISWERT_BIS", dtRow("BASISWERT_BIS")}})
+        Next
+        For i As Integer = 0 To idList.Count - 1
+            DorlaVex.C_Data.ExecuteSQL("DELETE FROM ANGEBOT_ABSCHLAG WHERE ID = " & idList(i))
+        Next
+        RefreshGrid()
+        _bolChange = True
+        EnableButtons(True)
+    End Sub
+
+    Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        ' Reloading from the database discards every unsaved grid edit.
+        EnableButtons(True)
+        RefreshGrid()
+    End Sub
+
+    Private Sub RefreshGrid()
+        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = " & IdAngebotKopf & " ORDER BY LINE")
+    End Sub
+
 End Class

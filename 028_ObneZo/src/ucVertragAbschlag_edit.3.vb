@@ -133,4 +133,159 @@ Partial Public Class ucVertragAbschlag_edit
 
     End Sub
 
+    ''' <summary>
+    ''' Loads the contract's deductions as ucAbschlag_edit.Run does for an invoice. pEdit opens the
+    ''' control directly in edit mode without reloading the grid.
+    ''' </summary>
+    Public Sub Run(ByVal pIdVertragKopf As Integer, ByVal pReadOnly As Boolean, ByVal pEdit As Boolean)
+        ID_VertragKopf = pIdVertragKopf
+        bolReadOnly = pReadOnly
+        _bolChange = False
+        C_Loc.LoadFormStrings(Me, True)
+        colSTATISTIK.ColumnEdit = C_GridDX.FormatLookUpEdit(DorlaVex.C_Data.Table("SELECT ID,LANG FROM T_ABSCHLAG_TYP"))
+        colMwst.ColumnEdit = C_GridDX.FormatLookUpEdit(DorlaVex.C_Data.Table("SELECT ID,KURZ FROM T_MWST ORDER BY LDNR"))
+        colBEZEICHNUNG.ColumnEdit = C_GridDX.FormatColText(250)
+        colWERT.ColumnEdit = C_GridDX.FormatColNum("-###,##0.00")
+        ' colErr is keyed by the deduction type ID, with the flags TypAllows reads.
+        colErr.Clear()
+        Dim dtAbschlagDef As DataTable = DorlaVex.C_Data.Table("SELECT ID,(CASE WHEN (MENGE_AUS = 'SUMME' AND IST_PROZENT = 1) OR IST_BRUTTO_CALC=1 THEN 1 ELSE 0 END) AS IST_BRUTTO_CALC,IST_SELEKTION,IST_BEZUGSZEILE,IST_SKONTO,IST_MWST FROM T_ABSCHLAG_TYP")
+        For j As Integer = 0 To dtAbschlagDef.Rows.Count - 1
+            colErr.Add(New Object() {dtAbschlagDef.Rows(j)("IST_BRUTTO_CALC"), dtAbschlagDef.Rows(j)("IST_SELEKTION"), dtAbschlagDef.Rows(j)("IST_BEZUGSZEILE"), dtAbschlagDef.Rows(j)("IST_SKONTO"), dtAbschlagDef.Rows(j)("IST_MWST")}, dtAbschlagDef.Rows(j)("ID").ToString, Nothing, Nothing)
+        Next
+        ' The templates are chosen by the address category type, as for invoices: "ABSCHLAG_" plus TYP.
+        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM VERTRAG_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = VERTRAG_KOPF.ID_T_KAT_ADRESS WHERE VERTRAG_KOPF.ID = " & ID_VertragKopf)
+        strRelation = "ABSCHLAG_" & If(dtTyp.Rows.Count = 0, "", dtTyp.Rows(0)(0).ToString)
+        If Not pEdit Then
+            InitModelle()
+            RefreshGrid()
+        End If
+        EnableButtons(Not pEdit)
+    End Sub
+
+    ''' <summary>
+    ''' Value True is view mode and False is edit mode.
+    ''' </summary>
+    Private Sub EnableButtons(ByVal Value As Boolean)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcForm)
+        gvMain.OptionsBehavior.Editable = Not Value
+        sbAdd.Visible = Not Value
+        sbDelete.Visible = Not Value
+        bbiBearbeiten.Enabled = Not bolReadOnly And Value
+        bbiSpeichern.Enabled = Not Value
+        bbiAbbrechen.Enabled = Not Value
+        bbiModelle.Enabled = Not bolReadOnly And Value
+        bsiModelle.Enabled = Not bolReadOnly And Value
+        bbiClose.Enabled = Value
+    End Sub
+
+    Private Sub bbiBearbeiten_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
+        EnableButtons(False)
+    End Sub
+
+    Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
+        gvMain.CloseEditor()
+        ' bolSave marks the missing required cells in gvMain_CustomDrawCell while the check fails.
+        bolSave = True
+        For i As Integer = 0 To gvMain.RowCount - 1
+            Dim dtRow As DataRow = gvMain.GetDataRow(gvMain.GetRowHandle(i))
+            Dim strTyp As String = dtRow("ID_T_ABSCHLAG_TYP").ToString
+            If strTyp = "" Or dtRow("BEZEICHNUNG").ToString = "" Or (dtRow("WERT").ToString = "" AndAlso TypAllows(strTyp, 0)) Then
+                LanviVo.C_MssgBox.Meldung("FE-GL-10", LanviVo.ucMssgBoxTyp.Ok, "", "")
+                gcMain.Refresh()
+                Exit Sub
+            End If
+        Next
+        bolSave = False
+        ' Stored IDs are reused in ascending order for the grid rows; the rest are deleted.
+        Dim idList As New ArrayList
+        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & ID_VertragKopf & " ORDER BY ID")
+        For i As Integer = 0 To dt.Rows.Count - 1
+            idList.Add(dt.Rows(i)("ID"))
+        Next
+        For i As Integer = 0 To gvMain.RowCount - 1
+            Dim tmpID As Integer = 0
+            If idList.Count <> 0 Then
+                tmpID = idList(0)
+                idList.RemoveAt(0)
+            End If
+            Dim dtRow As DataRow = gvMain.GetDataRow(gvMain.GetRowHandle(i))
+            LanviVo.C_Layout.ExecuteFormatSQL("VERTRAG_ABSCHLAG", "ID", tmpID,
+            New Object(,) {{"ID_VERTRAG_KOPF", ID_VertragKopf}, {"ID_T_ABSCHLAG_TYP", dtRow("ID_T_ABSCHLAG_TYP")}, {"ID_T_ABSCHLAG", dtRow("ID_T_ABSCHLAG")}, {"LINE", dtRow("LINE")}, {"BEZEICHNUNG", dtRow("BEZEICHNUNG")}, {"WERT", dtRow("WERT")}, {"WERT_LINE", dtRow("WERT_LINE")}, {"SUBSET_DEF", dtRow("SUBSET_DEF")}, {"MWST_WIE_HOLZ", IIf(Not IsDBNull(dtRow("MWST_WIE_HOLZ")) AndAlso dtRow("MWST_WIE_HOLZ"), 1, 0)}, {"ID_T_MWST", dtRow("ID_T_MWST")},
+            {"SKONTO", IIf(Not IsDBNull(dtRow("SKONTO")) AndAlso dtRow("SKONTO"), 1, 0)},
+            {"WHEN_0_UNTERDRUCK", IIf(Not IsDBNull(dtRow("WHEN_0_UNTERDRUCK")) AndAlso dtRow("WHEN_0_UNTERDRUCK"), 1, 0)},
+            {"ERLOESRELEVANT", IIf(Not IsDBNull(dtRow("ERLOESRELEVANT")) AndAlso dtRow("ERLOESRELEVANT"), 1, 0)},
+            {"BASISWERT_VON", dtRow("BASISWERT_VON")}, {"BASISWERT_BIS", dtRow("BASISWERT_BIS")}})
+        Next
+        For i As Integer = 0 To idList.Count - 1
+            DorlaVex.C_Data.ExecuteSQL("DELETE FROM VERTRAG_ABSCHLAG WHERE ID = " & idList(i))
+        Next
+        RefreshGrid()
+        _bolChange = True
+        EnableButtons(True)
+    End Sub
+
+    Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        ' Reloading from the database discards every unsaved grid edit.
+        EnableButtons(True)
+        RefreshGrid()
+    End Sub
+
+    Private Sub RefreshGrid()
+        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & ID_VertragKopf & " ORDER BY LINE")
+    End Sub
+
+    Private Sub gvMain_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvMain.FocusedRowChanged
+        ' A row can only be deleted while a data row has focus.
+        sbDelete.Enabled = gvMain.FocusedRowHandle >= 0
+    End Sub
+
+    Private Sub gvMain_RowCountChanged(sender As Object, e As EventArgs) Handles gvMain.RowCountChanged
+        gvMain_FocusedRowChanged(gvMain, Nothing)
+    End Sub
+
+    Private Sub bbiModelle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiModelle.ItemClick
+        ' As in ucAngebotAbschlag_edit: the template dialog, then the menu is rebuilt.
+        Dim intBtnID As Integer = IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0)
+        Using myF_models As New CalneRio.F_ModelsDX
+            myF_models.Run(strRelation, "VERTRAG_ABSCHLAG" & ID_VertragKopf, intBtnID, Nothing)
+        End Using
+        InitModelle()
+    End Sub
+
+    Private Sub InitModelle()
+        bsiModelle.ItemLinks.Clear()
+        Dim strCap As Collection = C_Loc.LoadColString(0, "214", "")
+        Dim buttonls As New DevExpress.XtraBars.BarButtonItem(rcAbschlag.Manager, strCap("214"))
+        AddHandler buttonls.ItemClick, AddressOf Model_Changed
+        buttonls.Tag = ""
+        buttonls.Name = 0
+        bsiModelle.AddItem(buttonls)
+        Dim MyModel As DataTable = DorlaVex.C_Data.Table("midetor_MODELS_REL_SEL", {DorlaVex.C_Data.ParBindInt32("ID_USER", LanviVo.C_SharedData.ID_User), DorlaVex.C_Data.ParBindInt32("ID_ACL", LanviVo.C_SharedData.ID_ACL), DorlaVex.C_Data.ParBindNVarCh("RELATION", 70, strRelation)})
+        Dim intactModelID As Integer = C_Abschlag.ActualVertragAbschlag(ID_VertragKopf, strRelation)
+        bsiModelle.Name = 0
+        bsiModelle.Tag = ""
+        bsiModelle.Caption = strCap("214")
+        For i As Integer = 0 To MyModel.Rows.Count - 1
+            buttonls = New DevExpress.XtraBars.BarButtonItem(rcAbschlag.Manager, MyModel.Rows(i).Item("NAME").ToString)
+            buttonls.Tag = MyModel.Rows(i).Item("MODEL").ToString
+            buttonls.Name = MyModel.Rows(i).Item("ID").ToString
+            bsiModelle.AddItem(buttonls)
+            AddHandler buttonls.ItemClick, AddressOf Model_Changed
+            If intactModelID <> 0 AndAlso intactModelID = MyModel.Rows(i).Item("ID") Then Model_Changed(bsiModelle.ItemLinks(i + 1), Nothing)
+        Next
+    End Sub
+
+    Private Sub Model_Changed(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+        ' Without event args the template is only shown as selected, not saved again.
+        Dim item As DevExpress.XtraBars.BarItem = If(e Is Nothing, sender.Item, e.Item)
+        bsiModelle.Caption = item.Caption
+        bsiModelle.Tag = item.Tag
+        bsiModelle.Name = item.Name
+        If e IsNot Nothing Then
+            C_Abschlag.SaveVertragAbschlag(ID_VertragKopf, CInt(item.Name))
+            RefreshGrid()
+            _bolChange = True
+        End If
+    End Sub
+
 End Class

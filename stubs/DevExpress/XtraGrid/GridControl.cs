@@ -171,6 +171,7 @@ namespace DevExpress.XtraGrid
         public event ViewFocusEventHandler FocusedViewChanged;
         /// <summary>Key presses in the cell editor.</summary>
         public event KeyEventHandler EditorKeyDown;
+        public event KeyPressEventHandler EditorKeyPress;
         public event EventHandler<ViewOperationEventArgs> ViewRegistered;
         protected override void OnKeyDown(KeyEventArgs e)
         {
@@ -211,7 +212,8 @@ namespace DevExpress.XtraGrid
             CloseEditor();
             editColumn = column; editRow = rowHandle;
             editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
-            editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
+            editor.KeyPress += (s, e) => EditorKeyPress?.Invoke(this, e);
+            editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (editColumn != null && editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseKeyDown(s, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
             editor.Leave += (s, e) => CloseEditor();
             Controls.Add(editor);
         }
@@ -224,6 +226,9 @@ namespace DevExpress.XtraGrid
             {
                 var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(View.GetRowCellValue(editRow, editColumn), box.Text);
                 if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(box, changing);
+                var validating = new System.ComponentModel.CancelEventArgs();
+                if (!changing.Cancel && editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseValidating(box, validating);
+                changing.Cancel |= validating.Cancel;
                 if (!changing.Cancel) View.SetRowCellValue(editRow, editColumn, changing.NewValue);
             }
             Controls.Remove(box);

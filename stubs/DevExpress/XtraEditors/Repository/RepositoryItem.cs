@@ -26,6 +26,10 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         public event EventHandler EditValueChanged;
+        public event KeyEventHandler KeyDown;
+        public event CancelEventHandler Validating;
+        internal void RaiseKeyDown(object editor, KeyEventArgs e) { KeyDown?.Invoke(editor, e); }
+        internal void RaiseValidating(object editor, CancelEventArgs e) { Validating?.Invoke(editor, e); }
         internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }

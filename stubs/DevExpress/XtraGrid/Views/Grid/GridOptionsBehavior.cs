@@ -9,5 +9,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ReadOnly { get; set; }
         public bool AllowAddRows { get; set; } = true;
         public bool AllowDeleteRows { get; set; } = true;
+        public GridEditingMode EditingMode { get; set; }
     }
 }
