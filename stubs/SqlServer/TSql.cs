@@ -71,6 +71,9 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"(\[dbo\]|\bdbo)\s*\.\s*", "", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
+            // INSERT ... VALUES (...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
+            s = Regex.Replace(s, "\\)\\s*(SELECT\\s+IDENT_CURRENT\\b)", "); $1", I);
+            s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);

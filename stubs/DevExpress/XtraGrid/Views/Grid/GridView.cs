@@ -135,7 +135,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>The value of a group row; the stand-in shows no group rows, so there is none.</summary>
         public object GetGroupRowValue(int rowHandle) { return null; }
         /// <summary>Adds a row to the DataSource's list (a DataView adds an uncommitted DataRowView) and focuses it.</summary>
-        public void AddNewRow() { var l = DataList as System.ComponentModel.IBindingList; if (l == null || !l.AllowNew) return; l.AddNew(); LayoutChanged(); FocusedRowHandle = l.Count - 1; }
+        public void AddNewRow() { var l = DataList as System.ComponentModel.IBindingList; if (l == null || !l.AllowNew) return; l.AddNew(); LayoutChanged(); FocusedRowHandle = l.Count - 1; InitNewRow?.Invoke(this, new InitNewRowEventArgs(FocusedRowHandle)); }
         /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
         public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
     }
