@@ -127,4 +127,6 @@ Public Enum ucMssgBoxTyp
     TypError = Fehler
     TypYesNo = Sicher
     TypInformation = Info
+    MB_ICO_STP = Fehler
+    MB_ICO_FRG = Sicher
 End Enum

@@ -1,6 +1,6 @@
 Imports CalbeTra.c_format
 Imports DorlaVex.C_Data
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports CalneRio
 
 Public Class ucAngebotKopf_info

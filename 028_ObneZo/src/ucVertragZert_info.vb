@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 Imports JalviVia.C_GridDX
 Imports DorlaVex.C_Data
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Public Class ucVertragZert_info
     Private ID_VertragKopf As Integer

@@ -22,6 +22,8 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public StackGroup DocumentGroup { get { return RootContainer; } }
         public event EventHandler<QueryControlEventArgs> QueryControl;
         public event EventHandler<DeferredControlLoadEventArgs> ControlShown;
+        /// <summary>Raised when a layout of an older version is restored; the stand-in restores none.</summary>
+        public event EventHandler LayoutUpgrade;
 
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }
         public void RestoreLayoutFromStream(Stream stream) { XDocument.Load(stream); }
