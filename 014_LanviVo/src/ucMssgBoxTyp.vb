@@ -114,4 +114,10 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
     ScreenFehler = Fehler
+    ''' <summary>
+    ''' Names 028's timber-store and time-recording forms pass: errors, and a yes/no question whether to save anyway.
+    ''' </summary>
+    MT_FEHLER = Fehler
+    SmallError = Fehler
+    CanSave = Sicher
 End Enum

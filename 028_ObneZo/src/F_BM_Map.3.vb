@@ -11,7 +11,6 @@ Imports System.Web
 Imports DorlaVex
 Partial Public Class F_BM_Map
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-    Private ReadOnly Property MapControl As GMapControl
     Private Sub bbiGeoObjLoschen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiGeoObjLoschen.ItemClick
         Dim IDvalue As Integer = 0
         Dim attachKey As String = ""

@@ -10,6 +10,7 @@ Imports ValvaLia.C_Focus
 Imports DorlaVex.C_Data
 Imports GalleZa
 Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports LanreTo.C_AppSettings
 Imports CalneRio
 

@@ -23,6 +23,7 @@ Imports DorlaVex
 Imports GalleZa
 Imports ZenroRa
 Imports LanreTo
+Imports WfpNGgen
 Imports CalneRio
 Imports MidetorNGgen
 

@@ -1,8 +1,7 @@
 Partial Public Class ucKopfBM_edit
-    Inherits DevExpress.XtraEditors.XtraUserControl
 
     Private Sub bbiInfo_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiInfo.ItemClick
-        Dim F As New F_DetailInfo()
+        Dim F As New CalneRio.F_DetailInfo()
         Call F.Run(CStr(ID_BM_Kopf), "BM_KOPF")
         F.Dispose()
     End Sub

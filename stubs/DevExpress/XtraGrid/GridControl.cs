@@ -144,6 +144,7 @@ namespace DevExpress.XtraGrid
         {
             base.OnMouseDown(e);
             Focus();
+            if (mainView != null) mainView.RaiseMouseDown(e);
             var view = View;
             if (view == null) return;
             if (e.Y < RowHeight)
@@ -193,6 +194,12 @@ namespace DevExpress.XtraGrid
         {
             base.OnDoubleClick(e);
             if (mainView != null) mainView.RaiseDoubleClick(e);
+        }
+
+        protected override void OnMouseMove(MouseEventArgs e)
+        {
+            base.OnMouseMove(e);
+            if (mainView != null) mainView.RaiseMouseMove(e);
         }
 
         protected override void OnMouseUp(MouseEventArgs e)

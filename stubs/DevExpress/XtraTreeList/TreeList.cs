@@ -61,6 +61,23 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<BeforeDropNodeEventArgs> BeforeDropNode;
         public event EventHandler<CellValueChangedEventArgs> CellValueChanged;
         public event CancelEventHandler ShowingEditor;
+        public event EventHandler<BeforeExpandEventArgs> BeforeExpand;
+        public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
+        protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
+        {
+            if (e.Node?.Tag is TreeListNode node && BeforeExpand != null) { var a = new BeforeExpandEventArgs(node); BeforeExpand(this, a); e.Cancel = !a.CanExpand; }
+            base.OnBeforeExpand(e);
+        }
+        /// <summary>A right click opens the node menu (or an empty user menu off the nodes) once PopupMenuShowing has filled it.</summary>
+        protected override void OnMouseUp(MouseEventArgs e)
+        {
+            base.OnMouseUp(e);
+            if (e.Button != MouseButtons.Right || PopupMenuShowing == null) return;
+            var node = CalcHitInfo(e.Location).Node;
+            var a = new PopupMenuShowingEventArgs(node != null ? new DevExpress.XtraTreeList.Menu.TreeListNodeMenu(this, node) : new DevExpress.XtraTreeList.Menu.TreeListMenu(this), e.Location);
+            PopupMenuShowing(this, a);
+            if (a.Allow && a.Menu != null) a.Menu.ShowPopup(this, e.Location);
+        }
 
         /// <summary>The columns shown, in their VisibleIndex order.</summary>
         public IEnumerable<TreeListColumn> VisibleColumns { get { return Columns.Where(c => c.VisibleIndex >= 0).OrderBy(c => c.VisibleIndex); } }

@@ -1,3 +1,9 @@
+#if DX_STANDIN
+// DX_STANDIN: the vendor's editor internals are not had; a date editor cell whose value is a DateTimeOffset, shown by the grid as text.
+namespace DevExpress.XtraEditors.Repository {
+    public class RepositoryItemDateTimeOffsetEdit : RepositoryItemDateEdit {}
+}
+#else
 #nullable disable
 namespace DevExpress.XtraEditors.Repository
 {
@@ -242,3 +248,5 @@ namespace DevExpress.XtraEditors.Repository
         }
     }
 }
+
+#endif

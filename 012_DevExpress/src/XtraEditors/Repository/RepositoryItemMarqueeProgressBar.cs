@@ -1,3 +1,9 @@
+#if DX_STANDIN
+// DX_STANDIN: the vendor's editor internals are not had; a progress bar cell whose animation is kept as Stopped/Paused, not drawn.
+namespace DevExpress.XtraEditors.Repository {
+    public class RepositoryItemMarqueeProgressBar : RepositoryItemProgressBar { public bool Stopped { get; set; } public bool Paused { get; set; } public int MarqueeAnimationSpeed { get; set; } = 100; }
+}
+#else
 namespace DevExpress.XtraEditors.Repository {
     using DevExpress.Utils;
     using DevExpress.Utils.Design;
@@ -125,3 +131,5 @@ namespace DevExpress.XtraEditors.Repository {
         #endregion appearance
     }
 }
+
+#endif

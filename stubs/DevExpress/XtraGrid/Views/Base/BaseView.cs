@@ -22,6 +22,9 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
         public event System.Windows.Forms.MouseEventHandler MouseUp;
         protected internal void RaiseMouseUp(System.Windows.Forms.MouseEventArgs e) { MouseUp?.Invoke(this, e); }
+        public event System.Windows.Forms.MouseEventHandler MouseDown, MouseMove;
+        protected internal void RaiseMouseDown(System.Windows.Forms.MouseEventArgs e) { MouseDown?.Invoke(this, e); }
+        protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;

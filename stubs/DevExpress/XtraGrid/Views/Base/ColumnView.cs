@@ -37,6 +37,8 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         /// <summary>Raised (by the column) when a column is moved, shown or hidden.</summary>
         public event EventHandler ColumnPositionChanged;
+        /// <summary>Header drags are not done by the stand-in's grid: declared for handlers, not raised.</summary>
+        public event EventHandler<DragObjectStartEventArgs> DragObjectStart;
 
         /// <summary>Makes a visible column for every field of the DataSource.</summary>
         public void PopulateColumns() { PopulateColumns(GridControl == null ? null : GridControl.DataSource); }

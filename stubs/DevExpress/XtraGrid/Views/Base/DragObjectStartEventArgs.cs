@@ -1,0 +1,13 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.DragObjectStartEventArgs.
+using System;
+
+namespace DevExpress.XtraGrid.Views.Base
+{
+    /// <summary>A column (or other view object) starts being dragged; Allow = False stops it.</summary>
+    public class DragObjectStartEventArgs : EventArgs
+    {
+        public DragObjectStartEventArgs(object dragObject) { DragObject = dragObject; }
+        public object DragObject { get; }
+        public bool Allow { get; set; } = true;
+    }
+}
