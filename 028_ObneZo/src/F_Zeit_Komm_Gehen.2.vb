@@ -6,6 +6,9 @@ Imports JaldeRio
 Imports CalneRio
 Imports DorlaVex
 Imports MidetorLocCore
+Imports WfpLocCore.C_Loc
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Position
 
 Partial Public Class F_Zeit_Komm_Gehen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

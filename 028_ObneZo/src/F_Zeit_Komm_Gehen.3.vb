@@ -9,6 +9,8 @@ Imports JalviVia
 Imports ValvaLia
 Imports ObraBex
 Imports DorlaVex
+Imports DorlaVex.C_Data
+Imports CalbeTra.c_format
 Imports ObneZo.c_Lohn
 Imports CalneRio
 

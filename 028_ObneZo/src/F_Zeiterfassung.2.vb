@@ -30,7 +30,7 @@ Partial Public Class F_Zeiterfassung
     ''' </summary>
     Public Sub RunMDI(ByRef pIdZeitErfassungByRef As Integer, ByVal pReadOnly As Boolean)
         LoadFormStrings(Me, True)
-        Dim FormAction As New C_FormAction(Me)
+        Dim FormAction As New CalneRio.C_FormAction(Me)
         FormAction.InitCustomActionMenu()
 
         bolReadOnly = pReadOnly
@@ -238,7 +238,7 @@ Partial Public Class F_Zeiterfassung
             gvArbeitsZeit.Focus()
         End If
 
-        SetRibbonObjectVisibility(rcData)
+        CalneRio.C_FormAction.SetRibbonObjectVisibility(rcData)
 
     End Sub
 

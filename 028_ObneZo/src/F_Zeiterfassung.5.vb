@@ -2,6 +2,9 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports LanviVo
 Imports DorlaVex
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Comm
+Imports WfpNGgen
 Imports MidetorNGgen
 Imports CalneRio
 

@@ -7,7 +7,9 @@ Imports JalviVia.C_GridDX
 Imports DorlaVex
 Imports MidetorNGgen
 Imports MidetorNGgen.C_Gen
+Imports WfpNGgen.C_Gen
 Imports MidetorNGgen.C_Selection
+Imports WfpNGgen.C_Selection
 
 
 Partial Public Class F_Zeiterfassung

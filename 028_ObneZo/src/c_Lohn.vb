@@ -19,7 +19,7 @@ Public Class c_Lohn
     Public Shared Function ZEIT_KOMM_GEHEN_DEL(ByVal IDs As String) As Boolean
         Dim ok As Boolean = False
         Dim ar_id() As String = Split(IDs, ",")
-        If C_MssgBox.Meldung(MssgBoxNr:="SI-GL-01", BoxTyp:=ucMssgBoxTyp.YesNo) = MsgBoxResult.Yes Then
+        If C_MssgBox.Meldung("SI-GL-01", ucMssgBoxTyp.YesNo) = MsgBoxResult.Yes Then
 
             For i As Integer = 0 To UBound(ar_id)
                 BeginTransaction()
@@ -29,7 +29,7 @@ Public Class c_Lohn
                     ok = True
                     Commit()
                 Catch ex As Exception
-                    C_MssgBox.Meldung(MssgBoxNr:="FE-GL-34{" & vbCrLf & ex.Message & "}", BoxTyp:=ucMssgBoxTyp.Ok)
+                    C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Ok)
                     Rollback()
                 End Try
             Next
