@@ -6,9 +6,7 @@ Imports LanviVo.C_MssgBox
 Imports JalviVia.C_GridDX
 Imports DorlaVex
 Imports MidetorNGgen
-Imports MidetorNGgen.C_Gen
 Imports WfpNGgen.C_Gen
-Imports MidetorNGgen.C_Selection
 Imports WfpNGgen.C_Selection
 
 
