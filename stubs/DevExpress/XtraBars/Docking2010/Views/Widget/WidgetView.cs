@@ -22,6 +22,8 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public StackGroup DocumentGroup { get { return RootContainer; } }
         public event EventHandler<QueryControlEventArgs> QueryControl;
         public event EventHandler<DeferredControlLoadEventArgs> ControlShown;
+        /// <summary>The stand-in's saved layouts carry no version: declared for handlers, not raised.</summary>
+        public event EventHandler<DevExpress.Utils.LayoutUpgradeEventArgs> LayoutUpgrade;
 
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }
         public void RestoreLayoutFromStream(Stream stream) { XDocument.Load(stream); }
