@@ -1,16 +1,14 @@
 // Stand-in for the DevExpress library: DevExpress.XtraTreeList.PopupMenuShowingEventArgs.
 using System;
-using System.Drawing;
-using DevExpress.XtraTreeList.Menu;
 
 namespace DevExpress.XtraTreeList
 {
     public class PopupMenuShowingEventArgs : EventArgs
     {
-        public PopupMenuShowingEventArgs(TreeListMenu menu, Point point) { Menu = menu; Point = point; }
-        public TreeListMenu Menu { get; set; }
-        /// <summary>Where the menu opens, in the tree list's coordinates.</summary>
-        public Point Point { get; }
+        public PopupMenuShowingEventArgs(System.Drawing.Point point) { Point = point; }
+        public PopupMenuShowingEventArgs(DevExpress.XtraTreeList.Menu.TreeListMenu menu, System.Drawing.Point point) : this(point) { Menu = menu; }
+        public DevExpress.XtraTreeList.Menu.TreeListMenu Menu { get; set; }
+        public System.Drawing.Point Point { get; }
         public bool Allow { get; set; } = true;
     }
 }

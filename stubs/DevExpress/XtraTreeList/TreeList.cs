@@ -61,13 +61,6 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<BeforeDropNodeEventArgs> BeforeDropNode;
         public event EventHandler<CellValueChangedEventArgs> CellValueChanged;
         public event CancelEventHandler ShowingEditor;
-        public event EventHandler<BeforeExpandEventArgs> BeforeExpand;
-        public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
-        protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
-        {
-            if (e.Node?.Tag is TreeListNode node && BeforeExpand != null) { var a = new BeforeExpandEventArgs(node); BeforeExpand(this, a); e.Cancel = !a.CanExpand; }
-            base.OnBeforeExpand(e);
-        }
         /// <summary>A right click opens the node menu (or an empty user menu off the nodes) once PopupMenuShowing has filled it.</summary>
         protected override void OnMouseUp(MouseEventArgs e)
         {
@@ -284,6 +277,27 @@ namespace DevExpress.XtraTreeList
             return !e.Cancel;
         }
 
+        public event EventHandler<NodeEventArgs> AfterCheckNode;
+        public event EventHandler<CheckNodeEventArgs> BeforeCheckNode;
+        public new event EventHandler<BeforeExpandEventArgs> BeforeExpand;
+        /// <summary>Cell drawing, editing-time editors and the context menu are not rebuilt; handlers are kept.</summary>
+        public event EventHandler<CellValueChangedEventArgs> CellValueChanging;
+        public event EventHandler<CustomDrawNodeCellEventArgs> CustomDrawNodeCell;
+        public event EventHandler<GetCustomNodeCellEditEventArgs> CustomNodeCellEditForEditing;
+        public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
+        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (e.Node?.Tag is TreeListNode n) AfterCheckNode?.Invoke(this, new NodeEventArgs(n)); }
+        protected override void OnBeforeCheck(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeCheck(e);
+            if (!(e.Node?.Tag is TreeListNode n) || BeforeCheckNode == null) return;
+            var a = new CheckNodeEventArgs(n); BeforeCheckNode(this, a); if (!a.CanCheck) e.Cancel = true;
+        }
+        protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeExpand(e);
+            if (!(e.Node?.Tag is TreeListNode n) || BeforeExpand == null) return;
+            var a = new BeforeExpandEventArgs(n); BeforeExpand(this, a); if (!a.CanExpand) e.Cancel = true;
+        }
         protected override void OnAfterSelect(TreeViewEventArgs e)
         {
             base.OnAfterSelect(e);

@@ -1,7 +1,11 @@
 #if DX_STANDIN
-// DX_STANDIN: the vendor's editor internals are not had; a progress bar cell whose animation is kept as Stopped/Paused, not drawn.
+// DX_STANDIN: the settings of a marquee progress bar, kept; the vendor's animation is not had.
 namespace DevExpress.XtraEditors.Repository {
-    public class RepositoryItemMarqueeProgressBar : RepositoryItemProgressBar { public bool Stopped { get; set; } public bool Paused { get; set; } public int MarqueeAnimationSpeed { get; set; } = 100; }
+    public class RepositoryItemMarqueeProgressBar : RepositoryItemProgressBar {
+        public bool Stopped { get; set; }
+        public bool Paused { get; set; }
+        public int MarqueeAnimationSpeed { get; set; } = 100;
+    }
 }
 #else
 namespace DevExpress.XtraEditors.Repository {
@@ -131,5 +135,4 @@ namespace DevExpress.XtraEditors.Repository {
         #endregion appearance
     }
 }
-
 #endif

@@ -22,13 +22,16 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
         public event System.Windows.Forms.MouseEventHandler MouseUp;
         protected internal void RaiseMouseUp(System.Windows.Forms.MouseEventArgs e) { MouseUp?.Invoke(this, e); }
-        public event System.Windows.Forms.MouseEventHandler MouseDown, MouseMove;
-        protected internal void RaiseMouseDown(System.Windows.Forms.MouseEventArgs e) { MouseDown?.Invoke(this, e); }
-        protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;
         protected internal void RaiseKeyDown(System.Windows.Forms.KeyEventArgs e) { KeyDown?.Invoke(this, e); }
+        public event System.Windows.Forms.MouseEventHandler MouseDown;
+        public event System.Windows.Forms.MouseEventHandler MouseMove;
+        public event System.Windows.Forms.KeyEventHandler KeyUp;
+        protected internal void RaiseMouseDown(System.Windows.Forms.MouseEventArgs e) { MouseDown?.Invoke(this, e); }
+        protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
+        protected internal void RaiseKeyUp(System.Windows.Forms.KeyEventArgs e) { KeyUp?.Invoke(this, e); }
         public event EventHandler Click;
         protected internal void RaiseClick(EventArgs e) { Click?.Invoke(this, e); }
         /// <summary>Raised when the grid's data source (or the view's grid) changes.</summary>

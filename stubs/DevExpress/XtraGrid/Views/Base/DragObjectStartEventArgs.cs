@@ -3,7 +3,6 @@ using System;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    /// <summary>A column (or other view object) starts being dragged; Allow = False stops it.</summary>
     public class DragObjectStartEventArgs : EventArgs
     {
         public DragObjectStartEventArgs(object dragObject) { DragObject = dragObject; }
