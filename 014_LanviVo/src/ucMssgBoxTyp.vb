@@ -129,4 +129,10 @@ Public Enum ucMssgBoxTyp
     TypInformation = Info
     MB_ICO_STP = Fehler
     MB_ICO_FRG = Sicher
+    ''' <summary>
+    ''' Names 028's timber-store and time-recording forms pass: errors, and a yes/no question whether to save anyway.
+    ''' </summary>
+    MT_FEHLER = Fehler
+    SmallError = Fehler
+    CanSave = Sicher
 End Enum

@@ -6,6 +6,8 @@ namespace DevExpress.XtraTreeList
     public class PopupMenuShowingEventArgs : EventArgs
     {
         public PopupMenuShowingEventArgs(System.Drawing.Point point) { Point = point; }
+        public PopupMenuShowingEventArgs(DevExpress.XtraTreeList.Menu.TreeListMenu menu, System.Drawing.Point point) : this(point) { Menu = menu; }
+        public DevExpress.XtraTreeList.Menu.TreeListMenu Menu { get; set; }
         public System.Drawing.Point Point { get; }
         public bool Allow { get; set; } = true;
     }

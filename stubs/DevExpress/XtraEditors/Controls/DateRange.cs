@@ -6,7 +6,7 @@ namespace DevExpress.XtraEditors.Controls
     public class DateRange
     {
         public DateRange(DateTime startDate, DateTime endDate) { StartDate = startDate; EndDate = endDate; }
-        public DateTime StartDate { get; }
-        public DateTime EndDate { get; }
+        public DateTime StartDate { get; set; }
+        public DateTime EndDate { get; set; }
     }
 }

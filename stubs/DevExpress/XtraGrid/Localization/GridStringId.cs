@@ -10,6 +10,6 @@ namespace DevExpress.XtraGrid.Localization
         MenuColumnGroup, MenuColumnUnGroup, MenuColumnColumnCustomization, MenuColumnBestFit, MenuColumnFilterEditor,
         MenuColumnFindFilterShow, MenuColumnFindFilterHide, MenuColumnAutoFilterRowShow, MenuColumnAutoFilterRowHide,
         MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn,
-        MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns
+        MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns, MenuColumnFormatCondition, FindPanelClearButtonToolTip_SearchClear
     }
 }
