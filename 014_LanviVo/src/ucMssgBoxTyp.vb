@@ -114,4 +114,25 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
     ScreenFehler = Fehler
+    ''' <summary>
+    ''' Names the invoice forms and classes pass: error, info and yes/no(/cancel) boxes.
+    ''' </summary>
+    Alert = Fehler
+    Errr = Fehler
+    errMsg = Fehler
+    vbCritical = Fehler
+    PROTECT = Fehler
+    e_AngeforderterDialog = Fehler
+    MssgBoxOk = Info
+    OK_O = Info
+    vbInformation = Info
+    e_InfoType = Info
+    UmsPosWarn = Info
+    MssgBoxYesNo = Sicher
+    QuestionYesNo = Sicher
+    ucOkNo = Sicher
+    ucYesNo = Sicher
+    vbYesNo = Sicher
+    e_YesNoTyp = Sicher
+    YESNOCancel = SicherAbrech
 End Enum

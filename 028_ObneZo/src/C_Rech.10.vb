@@ -5,7 +5,7 @@ Imports ValvaLia
 Imports ObraBex
 Imports DorlaVex
 Imports MidetorKerneltFrmCore
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports System.Drawing.Printing
 Imports System.IO
 

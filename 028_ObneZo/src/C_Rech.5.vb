@@ -1,7 +1,7 @@
 #Region "Option/Import"
 Imports CalbeTra
 Imports DorlaVex
-Imports MidetorNGgen
+Imports WfpNGgen
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
 

@@ -1,5 +1,5 @@
 Imports System.Math
-Imports MidetorNGgen
+Imports WfpNGgen
 
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
@@ -18,7 +18,7 @@ Imports DevExpress.XtraRichEdit
 Imports DevExpress.XtraRichEdit.API.Native
 Imports DevExpress.XtraGrid.Columns.GridColumn
 Imports DevExpress.XtraPdfViewer
-Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class C_Rech
 

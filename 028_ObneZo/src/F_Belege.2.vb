@@ -14,10 +14,10 @@ Imports ObraBex
 Imports ValvaLia
 Imports DorlaVex
 Imports GalleZa
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports LanreTo
 Imports CalneRio
-Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_Belege
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -6,7 +6,7 @@ Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
 Imports CalneRio
-Imports MidetorNGgen
+Imports WfpNGgen
 
 Partial Public Class F_Belege
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -21,7 +21,7 @@ Imports ObraBex
 Imports ObraBex.MidetorRtfEdit
 Imports ObraBex.MidetorTextEdit
 Imports ObraBex.WfpHelpEdit
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports JaldeRio.C_GenNummer
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -4,7 +4,7 @@ Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraBars.Docking2010.Views.Widget
 Imports DevExpress.XtraGrid.Columns
 Imports CalbeTra
-Imports MidetorLocCore
+Imports WfpLocCore
 
 Partial Public Class F_Rech
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -9,7 +9,7 @@ Imports CalbeTra
 Imports JalviVia
 Imports GalleZa
 Imports LanviVo
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports MidetorDocCore
 Imports ObraBex
 Imports DorlaVex

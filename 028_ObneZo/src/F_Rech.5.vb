@@ -8,9 +8,9 @@ Imports DevExpress.XtraTreeList.Nodes
 Imports LanviVo
 Imports ValvaLia
 Imports DorlaVex
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports LanreTo
-Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_Rech
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

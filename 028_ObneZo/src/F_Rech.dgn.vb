@@ -2,7 +2,7 @@ Imports DevExpress.XtraBars
 Imports System.IO
 Imports LanviVo
 Imports DorlaVex
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_Rech
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

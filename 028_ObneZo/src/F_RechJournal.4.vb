@@ -11,7 +11,7 @@ Imports JalviVia
 Imports ValvaLia
 Imports ObraBex
 Imports DorlaVex
-Imports MidetorNGgen
+Imports WfpNGgen
 
 Partial Public Class F_RechJournal
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

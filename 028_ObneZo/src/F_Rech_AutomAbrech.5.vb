@@ -2,7 +2,7 @@ Imports ValvaLia
 Imports DorlaVex
 Imports GalleZa
 Imports LanviVo
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors
 Imports LanreTo

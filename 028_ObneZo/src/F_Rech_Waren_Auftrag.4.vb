@@ -2,7 +2,7 @@ Imports DevExpress.XtraBars
 Imports DevExpress.XtraTreeList
 Imports DevExpress.XtraTreeList.Nodes
 Imports LanviVo
-Imports MidetorNGgen
+Imports WfpNGgen
 Imports DorlaVex
 
 Partial Public Class F_Rech_Waren_Auftrag

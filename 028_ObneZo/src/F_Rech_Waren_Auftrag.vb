@@ -2,7 +2,7 @@ Imports DevExpress.Pdf.Native.BouncyCastle.Bcpg.OpenPgp
 Imports DevExpress.RichEdit.Core
 Imports DevExpress.XtraPdfViewer.Ribbon.Internal
 Imports DevExpress.XtraPrinting
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports LanreTo.C_SQL
 Imports JaldeRio.C_Import
 Imports JaldeRio.C_SQLStatements

@@ -1,4 +1,4 @@
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 Imports JalviVia.C_Fill
 Imports JalviVia.C_GridDX
 Imports DorlaVex.C_Data

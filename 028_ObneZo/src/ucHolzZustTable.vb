@@ -7,9 +7,9 @@ Imports CalbeTra
 Imports JalviVia
 Imports ValvaLia
 Imports DorlaVex
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports CalneRio
-Imports MidetorNGgen
+Imports WfpNGgen
 
 ''' <summary>
 ''' Class ucHolzZustTable

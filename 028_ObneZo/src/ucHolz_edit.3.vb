@@ -7,7 +7,7 @@ Imports LanviVo
 Imports CalbeTra
 Imports ValvaLia
 Imports JalviVia
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports LanreTo
 
 Partial Public Class ucHolz_edit

@@ -10,7 +10,7 @@ Imports LanviVo
 Imports DorlaVex
 Imports CalneRio
 Imports JaldeRio
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports ValvaLia
 Imports CalbeTra
 Imports JalviVia

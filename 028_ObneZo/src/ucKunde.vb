@@ -1,5 +1,5 @@
 Imports DorlaVex
-Imports MidetorLocCore
+Imports WfpLocCore
 
 Public Class ucKunde
 

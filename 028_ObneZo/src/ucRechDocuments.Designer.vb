@@ -21,13 +21,13 @@ Partial Class ucRechDocuments
     Private Sub InitializeComponent()
         Me.xtcPdfDocuments = New DevExpress.XtraTab.XtraTabControl()
         Me.xtpDocRechnung = New DevExpress.XtraTab.XtraTabPage()
-        Me.ucDocRechnung = New ObneZo.ucPDF()
+        Me.ucDocRechnung = New ValvaLia.ucPDF()
         Me.xtpDocLieferschein = New DevExpress.XtraTab.XtraTabPage()
-        Me.ucDocLieferschein = New ObneZo.ucPDF()
+        Me.ucDocLieferschein = New ValvaLia.ucPDF()
         Me.xtpDocStorno = New DevExpress.XtraTab.XtraTabPage()
-        Me.ucDocStorno = New ObneZo.ucPDF()
+        Me.ucDocStorno = New ValvaLia.ucPDF()
         Me.xtpDocument = New DevExpress.XtraTab.XtraTabPage()
-        Me.ucDocument = New ObneZo.ucPDF()
+        Me.ucDocument = New ValvaLia.ucPDF()
         CType(Me.xtcPdfDocuments, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.xtcPdfDocuments.SuspendLayout()
         Me.xtpDocRechnung.SuspendLayout()
@@ -126,10 +126,10 @@ Partial Class ucRechDocuments
     Friend WithEvents xtcPdfDocuments As DevExpress.XtraTab.XtraTabControl
     Friend WithEvents xtpDocRechnung As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents xtpDocLieferschein As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents ucDocRechnung As ucPDF
-    Friend WithEvents ucDocLieferschein As ucPDF
+    Friend WithEvents ucDocRechnung As ValvaLia.ucPDF
+    Friend WithEvents ucDocLieferschein As ValvaLia.ucPDF
     Friend WithEvents xtpDocStorno As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents ucDocStorno As ucPDF
+    Friend WithEvents ucDocStorno As ValvaLia.ucPDF
     Friend WithEvents xtpDocument As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents ucDocument As ucPDF
+    Friend WithEvents ucDocument As ValvaLia.ucPDF
 End Class

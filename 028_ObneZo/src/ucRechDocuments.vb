@@ -2,7 +2,7 @@ Imports DevExpress.Pdf
 Imports DevExpress.XtraEditors
 Imports DorlaVex
 Imports LanviVo
-Imports MidetorLocCore
+Imports WfpLocCore
 
 Public Class ucRechDocuments
 

@@ -1,5 +1,5 @@
 Imports DorlaVex
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports CalbeTra
 
 Public Class ucVertrag_info

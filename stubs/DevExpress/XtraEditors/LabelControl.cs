@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors
         public LabelAutoSizeMode AutoSizeMode { get; set; }
         public ImageAlignToText ImageAlignToText { get; set; }
         public int IndentBetweenImageAndText { get; set; }
+        public object StyleController { get; set; }
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public bool AllowHtmlString { get; set; }

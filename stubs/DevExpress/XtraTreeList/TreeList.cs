@@ -96,6 +96,8 @@ namespace DevExpress.XtraTreeList
         public void ClearNodes() { Nodes.Clear(); }
         /// <summary>The checked nodes, at every level.</summary>
         public List<TreeListNode> GetAllCheckedNodes() { return AllNodes().Where(n => n.Checked).ToList(); }
+        /// <summary>All nodes, depth first.</summary>
+        public List<TreeListNode> GetNodeList() { return AllNodes().ToList(); }
         public void UncheckAll() { foreach (var n in AllNodes()) n.Checked = false; }
         public void BestFitColumns() { foreach (var c in Columns) c.BestFit(); }
         public void ExpandAll() { base.ExpandAll(); }
@@ -173,6 +175,8 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<BeforeFocusNodeEventArgs> BeforeFocusNode;
         /// <summary>Raised after the focus moved to another node.</summary>
         public event EventHandler<NodeEventArgs> AfterFocusNode;
+        public event EventHandler<NodeEventArgs> AfterCheckNode;
+        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (!syncing && e.Node?.Tag is TreeListNode node) AfterCheckNode?.Invoke(this, new NodeEventArgs(node)); }
         public TreeListColumn FocusedColumn { get; set; }
 
         public void MoveFirst() { FocusedNode = Nodes.FirstNode; }

@@ -16,6 +16,6 @@ namespace DevExpress.XtraTreeList
         public bool ShowCheckBoxes { get; set; }
         public DefaultNodeCheckBoxStyle CheckBoxStyle { get; set; }
         public DrawFocusRectStyle FocusRectStyle { get; set; }
-        public bool ShowFilterPanelMode { get; set; }
+        public ShowFilterPanelMode ShowFilterPanelMode { get; set; }
     }
 }

@@ -5,6 +5,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemCalcEdit : RepositoryItemPopupBase
     {
             public event System.EventHandler ValueChanged;
+        public event DevExpress.XtraEditors.Controls.QueryProcessKeyEventHandler QueryProcessKey;
         internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
     }
 }

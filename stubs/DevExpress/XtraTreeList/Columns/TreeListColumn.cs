@@ -42,6 +42,7 @@ namespace DevExpress.XtraTreeList.Columns
         public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
         public FormatInfo Format { get; } = new FormatInfo();
         public DevExpress.XtraTreeList.Data.UnboundColumnType UnboundType { get; set; }
+        public System.Type UnboundDataType { get; set; }
         public SummaryItemType SummaryFooter { get; set; }
         public string SummaryFooterStrFormat { get; set; } = "";
         public void BestFit() { Width = System.Math.Max(MinWidth, GetCaption().Length * 8 + 16); }

@@ -89,6 +89,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
         public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
+        public event EventHandler<CustomMasterRowEventArgs> MasterRowExpanded;
         /// <summary>Drawing the filter panel is the renderer's part, not rebuilt; handlers are kept.</summary>
         public event EventHandler<CustomDrawObjectEventArgs> CustomDrawFilterPanel;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;

@@ -21,6 +21,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public DocumentProperties Properties { get; } = new DocumentProperties();
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;
+        public event System.EventHandler<ButtonEventArgs> CustomButtonClick;
         internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }
         internal void RaiseRestored() { Restored?.Invoke(this, System.EventArgs.Empty); }
     }

@@ -21,6 +21,8 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         /// <summary>The group documents are docked to: the root container.</summary>
         public StackGroup DocumentGroup { get { return RootContainer; } }
         public event EventHandler<QueryControlEventArgs> QueryControl;
+        public event EventHandler<QueryControlEventArgs> QueryMaximizedControl;
+        public event EventHandler LayoutUpgrade;
         public event EventHandler<DeferredControlLoadEventArgs> ControlShown;
 
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }

@@ -1,0 +1,17 @@
+Namespace My.Resources
+
+    ''' <summary>
+    ''' The program's image resources that its files read. The resource file with the program image
+    ''' (NG1) is not in the repo: NG1 is a plain blank image of the same use (window icon).
+    ''' </summary>
+    Friend Class Images
+        Private Shared m_NG1 As System.Drawing.Bitmap
+
+        Friend Shared ReadOnly Property NG1 As System.Drawing.Bitmap
+            Get
+                If m_NG1 Is Nothing Then m_NG1 = New System.Drawing.Bitmap(32, 32)
+                Return m_NG1
+            End Get
+        End Property
+    End Class
+End Namespace
