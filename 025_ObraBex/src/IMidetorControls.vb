@@ -14,6 +14,11 @@ Public Enum MidetorEditorSize
     ''' </summary>
     [Long]
     Custom
+    ''' <summary>
+    ''' Sizes the receipt form's designer names.
+    ''' </summary>
+    Small
+    Large
 End Enum
 
 Public Interface IMidetorControls

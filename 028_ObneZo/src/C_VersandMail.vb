@@ -166,7 +166,7 @@ Public Class C_VersandMail
                                                         .SmtpPassword = C_Password.PasswordDecryptGet(dt.Rows(0)("PASSWORD").ToString(), .SmtpDomain = dt.Rows(0)("DOMAIN").ToString(), .SmtpSSL = dt.Rows(0)("USE_SSL")),
                                                         .SmtpNotifyEmail = CBool(dt.Rows(0)("USE_DELIVERY_NOTIFICATION")),
                                                         .SendMailProtocol = CType(dt.Rows(0)("SEND_PROTOCOL"), C_MailConfigaration.SendProtocol),
-                                                        .SendAuthType = If(CBool(dt.Rows(0)("SEND_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth, C_MailConfigaration.AuthType.Basic)
+                                                        .SendAuthType = If(CBool(dt.Rows(0)("SEND_AUTH_TYPE")), C_MailConfigaration.AuthType.OAuth2, C_MailConfigaration.AuthType.Basic)
                                                     }
                 ' These two assignments must stay after the initializer, because the With block
                 ' does not set SmtpDomain or SmtpSSL.

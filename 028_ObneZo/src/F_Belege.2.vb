@@ -10,6 +10,7 @@ Imports MidetorAI
 Imports CalbeTra
 Imports LanviVo
 Imports JalviVia
+Imports C_Layout = JalviVia.C_Layout
 Imports ObraBex
 Imports ValvaLia
 Imports DorlaVex

@@ -1,4 +1,5 @@
 Imports JalviVia
+Imports C_Layout = JalviVia.C_Layout
 Imports System.ComponentModel
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraPdfViewer

@@ -11,6 +11,9 @@ Imports DorlaVex
 Imports WfpNGgen
 Imports Microsoft.Data.SqlClient
 Imports CalneRio
+Imports ValvaLia
+Imports JalviVia
+Imports C_Layout = LanviVo.C_Layout
 
 Partial Public Class F_Belege
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

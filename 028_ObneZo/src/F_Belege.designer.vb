@@ -1486,7 +1486,7 @@ Partial Class F_Belege
         uchEinheit.Name = "uchEinheit"
         uchEinheit.TabIndex = 16
         uchEinheit.ValueCaption = "Einheit$"
-        uchEinheit.ValueEditorSize = ObraBex.WfpEditorSize.Small
+        uchEinheit.ValueEditorSize = ObraBex.MidetorEditorSize.Small
         ' 
         ' uchWarenkatalog
         ' 
@@ -1664,9 +1664,9 @@ Partial Class F_Belege
         ucnMengeErlos.Name = "ucnMengeErlos"
         ucnMengeErlos.TabIndex = 11
         ucnMengeErlos.ValueCaption = "Menge$"
-        ucnMengeErlos.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Left
+        ucnMengeErlos.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Left
         ucnMengeErlos.ValueDecimal = 2
-        ucnMengeErlos.ValueEditorSize = ObraBex.WfpEditorSize.Large
+        ucnMengeErlos.ValueEditorSize = ObraBex.MidetorEditorSize.Large
         ucnMengeErlos.ValueSize = 8
         ' 
         ' ucnMengeKosten
@@ -1676,9 +1676,9 @@ Partial Class F_Belege
         ucnMengeKosten.Name = "ucnMengeKosten"
         ucnMengeKosten.TabIndex = 10
         ucnMengeKosten.ValueCaption = "Menge$"
-        ucnMengeKosten.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Left
+        ucnMengeKosten.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Left
         ucnMengeKosten.ValueDecimal = 2
-        ucnMengeKosten.ValueEditorSize = ObraBex.WfpEditorSize.Large
+        ucnMengeKosten.ValueEditorSize = ObraBex.MidetorEditorSize.Large
         ucnMengeKosten.ValueSize = 8
         ' 
         ' lcEurKosten

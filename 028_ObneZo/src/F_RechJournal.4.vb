@@ -8,6 +8,7 @@ Imports DevExpress.XtraTreeList
 Imports LanviVo
 Imports CalbeTra
 Imports JalviVia
+Imports C_Layout = LanviVo.C_Layout
 Imports ValvaLia
 Imports ObraBex
 Imports DorlaVex

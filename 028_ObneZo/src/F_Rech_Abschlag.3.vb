@@ -8,9 +8,10 @@ Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports LanviVo.C_Position
 Imports CalbeTra
 Imports JalviVia
+Imports JalviVia.C_GridDX
 Imports ObraBex
 Imports DorlaVex.C_Data
-Imports MidetorLocCore.C_Loc
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_Rech_Abschlag
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -88,7 +89,7 @@ Partial Public Class F_Rech_Abschlag
                     ' The help list opens on the current type, and a chosen entry is written back
                     ' as its integer ID.
                     StrKurz = CType(sender, LookUpEdit).EditValue.ToString
-                    If GridHelp(Me, "", StrKurz, "SELECT 1 AS ID,'Eur' AS KURZ,'Euro' AS LANG UNION ALL " _
+                    If LanviVo.C_Position.GridHelp(Me, "", StrKurz, "SELECT 1 AS ID,'Eur' AS KURZ,'Euro' AS LANG UNION ALL " _
                                 & "SELECT 2,'%','Prozent' UNION ALL " _
                                 & "SELECT 3,'Eur/Einh.','Euro/Einheit' " _
                                 & "ORDER BY ID") Then CType(sender, LookUpEdit).EditValue = CType(StrKurz, Integer)

@@ -69,4 +69,8 @@ Partial Public Class F_Rech_Waren_Forderung
         LanviVo.C_Position.SaveFormDX(Me)
     End Sub
 
+    Private Sub F_Rech_Waren_Forderung_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        LanviVo.C_Position.LoadFormDX(Me)
+    End Sub
+
 End Class

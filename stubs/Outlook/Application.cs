@@ -4,12 +4,22 @@ using System.Runtime.InteropServices;
 
 namespace Microsoft.Office.Interop.Outlook
 {
+    /// <summary>New Application() makes an ApplicationClass, as the interop's coclass does.</summary>
+    [ComImport, Guid("00063001-0000-0000-C000-000000000046"), CoClass(typeof(ApplicationClass))]
     public interface Application
     {
         NameSpace Session { get; }
         Explorer ActiveExplorer { get; }
         NameSpace GetNamespace(string type);
         object CreateItem(OlItemType itemType);
+    }
+
+    public delegate void ApplicationEvents_ItemSendEventHandler(object Item, ref bool Cancel);
+
+    /// <summary>The application's events; ItemSend is raised when Outlook sends an item.</summary>
+    public interface ApplicationEvents_Event
+    {
+        event ApplicationEvents_ItemSendEventHandler ItemSend;
     }
 
     public interface Explorer

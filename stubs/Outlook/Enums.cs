@@ -1,6 +1,8 @@
 // Stand-in for the Outlook interop library: the enumerations the callers name (values as Outlook's).
 namespace Microsoft.Office.Interop.Outlook
 {
+    public enum OlBodyFormat { olFormatUnspecified = 0, olFormatPlain = 1, olFormatHTML = 2, olFormatRichText = 3 }
+
     public enum OlItemType { olMailItem = 0, olAppointmentItem = 1, olContactItem = 2, olTaskItem = 3 }
 
     public enum OlDefaultFolders

@@ -6,6 +6,12 @@ namespace Microsoft.Office.Interop.Outlook
     public interface _MailItem
     {
         string To { get; set; }
+        string CC { get; set; }
+        string BCC { get; set; }
+        OlBodyFormat BodyFormat { get; set; }
+        string HTMLBody { get; set; }
+        void Save();
+        void Send();
         string Subject { get; set; }
         string Body { get; set; }
         string EntryID { get; }
@@ -59,7 +65,7 @@ namespace Microsoft.Office.Interop.Outlook
     public interface Attachments
     {
         int Count { get; }
-        object Add(object source);
+        object Add(object source, object type = null, object position = null, object displayName = null);
     }
 
     public interface Recipients

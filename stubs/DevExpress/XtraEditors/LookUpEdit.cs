@@ -22,5 +22,7 @@ namespace DevExpress.XtraEditors
         }
         /// <summary>The DataSource row of the current value, or null.</summary>
         public object GetSelectedDataRow() { return properties.GetRowByKeyValue(editValue); }
+        /// <summary>The named field of the current value's DataSource row, or null.</summary>
+        public object GetColumnValue(string fieldName) { var row = GetSelectedDataRow(); return row == null ? null : RepositoryItemLookUpEditBase.Member(row, fieldName); }
     }
 }

@@ -11,11 +11,14 @@ namespace DevExpress.XtraEditors
     {
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemProgressBar Properties { get; } = new RepositoryItemProgressBar();
+        public object MenuManager { get; set; }
+        public bool ShowProgressInTaskBar { get; set; }
         public object EditValue
         {
             get { return Value; }
             set
             {
+                if (Properties.Maximum > Properties.Minimum) { Minimum = Properties.Minimum; Maximum = Properties.Maximum; }
                 int v = value == null || value is DBNull ? Minimum : Convert.ToInt32(value);
                 Value = Math.Max(Minimum, Math.Min(Maximum, v));
             }

@@ -14,6 +14,9 @@ namespace DevExpress.XtraEditors
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemToggleSwitch Properties { get; private set; }
         public bool IsOn { get { return Checked; } set { Checked = value; } }
+        /// <summary>A read-only switch keeps its state: the user can't toggle it.</summary>
+        public bool ReadOnly { get { return !AutoCheck; } set { AutoCheck = !value; } }
+        public object MenuManager { get; set; }
         protected override void OnCheckedChanged(EventArgs e)
         {
             base.OnCheckedChanged(e);

@@ -192,7 +192,7 @@ namespace DevExpress.XtraGrid
         protected override void OnDoubleClick(EventArgs e)
         {
             base.OnDoubleClick(e);
-            if (mainView != null) mainView.RaiseDoubleClick(e);
+            if (mainView != null) mainView.RaiseDoubleClick(e is MouseEventArgs m && !(e is DevExpress.Utils.DXMouseEventArgs) ? new DevExpress.Utils.DXMouseEventArgs(m.Button, m.Clicks, m.X, m.Y, m.Delta) : e);
         }
 
         protected override void OnMouseUp(MouseEventArgs e)

@@ -4,5 +4,6 @@ namespace DevExpress.XtraRichEdit
     public class DocumentSaveOptions
     {
         public DocumentFormat DefaultFormat { get; set; } = DocumentFormat.Rtf;
+        public DocumentFormat CurrentFormat { get; set; }
     }
 }

@@ -26,6 +26,7 @@ namespace DevExpress.XtraRichEdit
         public override string Text { get { return Document.Box.Text; } set { Document.Box.Text = value; } }
         public string RtfText { get { return Document.Box.Rtf; } set { Document.Box.Rtf = value; } }
         public RichEditViewType ActiveViewType { get; set; }
+        public RichEditView ActiveView { get { return new RichEditView(Document.Box); } }
         public DocumentLayoutUnit LayoutUnit { get; set; }
         /// <summary>Read-only: the text box takes no input.</summary>
         public bool ReadOnly { get { return Document.Box.ReadOnly; } set { Document.Box.ReadOnly = value; } }

@@ -11,5 +11,11 @@ namespace DevExpress.XtraRichEdit
         public DocumentSaveOptions DocumentSaveOptions { get; } = new DocumentSaveOptions();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public HorizontalRulerOptions HorizontalRuler { get; } = new HorizontalRulerOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public VerticalRulerOptions VerticalRuler { get; } = new VerticalRulerOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public HorizontalScrollbarOptions HorizontalScrollbar { get; } = new HorizontalScrollbarOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public PrintingOptions Printing { get; } = new PrintingOptions();
     }
 }

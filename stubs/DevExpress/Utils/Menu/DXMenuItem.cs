@@ -8,6 +8,8 @@ namespace DevExpress.Utils.Menu
         public DXMenuItem() { }
         public DXMenuItem(string caption) { Caption = caption; }
         public DXMenuItem(string caption, EventHandler click) : this(caption) { if (click != null) Click += click; }
+        public DXMenuItem(string caption, EventHandler click, System.Drawing.Image image) : this(caption, click) { Image = image; }
+        public System.Drawing.Image Image { get; set; }
 
         public string Caption { get; set; } = "";
         public object Tag { get; set; }

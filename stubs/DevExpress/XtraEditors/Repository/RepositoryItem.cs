@@ -26,6 +26,8 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         public event EventHandler EditValueChanged;
+        public event System.Windows.Forms.KeyEventHandler KeyDown;
+        public event System.ComponentModel.CancelEventHandler Validating;
         internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }

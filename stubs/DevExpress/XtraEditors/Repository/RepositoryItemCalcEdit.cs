@@ -6,6 +6,7 @@ namespace DevExpress.XtraEditors.Repository
     {
             public event System.EventHandler ValueChanged;
         public event DevExpress.XtraEditors.Controls.QueryProcessKeyEventHandler QueryProcessKey;
+        internal void RaiseQueryProcessKey(object sender, System.Windows.Forms.Keys keyData) { QueryProcessKey?.Invoke(sender, new DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs(keyData)); }
         internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
     }
 }

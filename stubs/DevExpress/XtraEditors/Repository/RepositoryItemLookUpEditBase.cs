@@ -15,7 +15,7 @@ namespace DevExpress.XtraEditors.Repository
         public PopupFilterMode PopupFilterMode { get; set; }
         public BestFitMode BestFitMode { get; set; }
 
-        static object Member(object row, string name)
+        internal static object Member(object row, string name)
         {
             if (row == null || string.IsNullOrEmpty(name)) return row;
             var p = TypeDescriptor.GetProperties(row).Find(name, true);

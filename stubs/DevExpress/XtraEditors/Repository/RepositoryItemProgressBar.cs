@@ -6,6 +6,9 @@ namespace DevExpress.XtraEditors.Repository
     {
         public bool ShowTitle { get; set; }
         public bool PercentView { get; set; }
+        public int Minimum { get; set; }
+        public int Maximum { get; set; } = 100;
+        public int Step { get; set; } = 10;
         public DevExpress.XtraEditors.Controls.ProgressViewStyle ProgressViewStyle { get; set; }
         public override string GetDisplayText(object editValue)
         {

@@ -34,7 +34,7 @@ namespace DevExpress.XtraGrid.Columns
 
         public int ColumnHandle { get { return AbsoluteIndex; } }
         public int AbsoluteIndex { get { return View == null ? -1 : View.Columns.IndexOf(this); } }
-        public int Width { get { return width; } set { width = System.Math.Max(MinWidth, value); Changed(); } }
+        public int Width { get { return width; } set { int old = width; width = System.Math.Max(MinWidth, value); Changed(); if (old != width) View?.RaiseColumnWidthChanged(this); } }
         public int MinWidth { get; set; } = 20;
         public int VisibleWidth { get { return Visible ? width : 0; } }
         public void BestFit() { Width = System.Math.Max(MinWidth, GetCaption().Length * 8 + 16); }

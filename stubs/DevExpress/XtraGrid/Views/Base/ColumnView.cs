@@ -37,6 +37,8 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         /// <summary>Raised (by the column) when a column is moved, shown or hidden.</summary>
         public event EventHandler ColumnPositionChanged;
+        public event EventHandler<ColumnEventArgs> ColumnWidthChanged;
+        internal void RaiseColumnWidthChanged(DevExpress.XtraGrid.Columns.GridColumn column) { ColumnWidthChanged?.Invoke(this, new ColumnEventArgs(column)); }
 
         /// <summary>Makes a visible column for every field of the DataSource.</summary>
         public void PopulateColumns() { PopulateColumns(GridControl == null ? null : GridControl.DataSource); }

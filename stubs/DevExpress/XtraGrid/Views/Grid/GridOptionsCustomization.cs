@@ -4,6 +4,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     public class GridOptionsCustomization
     {
         public bool AllowRowSizing { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowMergedGrouping { get; set; }
         public bool AllowColumnResizing { get; set; } = true;
         public bool AllowSort { get; set; } = true;
         public bool CustomizationFormSearchBoxVisible { get; set; }

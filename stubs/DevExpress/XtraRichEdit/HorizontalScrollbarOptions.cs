@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.HorizontalScrollbarOptions.
+namespace DevExpress.XtraRichEdit
+{
+    public class HorizontalScrollbarOptions
+    {
+        public RichEditScrollbarVisibility Visibility { get; set; }
+    }
+}

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.PrintingOptions.
+namespace DevExpress.XtraRichEdit
+{
+    public class PrintingOptions
+    {
+        public PrintPreviewFormKind PrintPreviewFormKind { get; set; }
+    }
+}
