@@ -1,10 +1,9 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.ButtonEventArgs.
 namespace DevExpress.XtraBars.Docking2010
 {
-    /// <summary>Names the button of a document's or panel's button bar that was clicked.</summary>
-    public class ButtonEventArgs : System.EventArgs
+    public class ButtonEventArgs : BaseButtonEventArgs
     {
-        public ButtonEventArgs(IButton button) { Button = button; }
-        public IButton Button { get; }
+        public ButtonEventArgs(IButton button) : base(button) { }
+        public new IButton Button => (IButton)base.Button;
     }
 }

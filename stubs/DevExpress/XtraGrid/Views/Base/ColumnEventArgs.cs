@@ -1,8 +1,9 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.ColumnEventArgs.
+using System;
+
 namespace DevExpress.XtraGrid.Views.Base
 {
-    /// <summary>Names the column an event is about.</summary>
-    public class ColumnEventArgs : System.EventArgs
+    public class ColumnEventArgs : EventArgs
     {
         public ColumnEventArgs(DevExpress.XtraGrid.Columns.GridColumn column) { Column = column; }
         public DevExpress.XtraGrid.Columns.GridColumn Column { get; }
