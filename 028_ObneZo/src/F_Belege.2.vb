@@ -10,14 +10,15 @@ Imports MidetorAI
 Imports CalbeTra
 Imports LanviVo
 Imports JalviVia
+Imports C_Layout = JalviVia.C_Layout
 Imports ObraBex
 Imports ValvaLia
 Imports DorlaVex
 Imports GalleZa
-Imports MidetorLocCore
+Imports WfpLocCore
 Imports LanreTo
 Imports CalneRio
-Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_Belege
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

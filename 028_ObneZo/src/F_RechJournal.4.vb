@@ -8,10 +8,11 @@ Imports DevExpress.XtraTreeList
 Imports LanviVo
 Imports CalbeTra
 Imports JalviVia
+Imports C_Layout = LanviVo.C_Layout
 Imports ValvaLia
 Imports ObraBex
 Imports DorlaVex
-Imports MidetorNGgen
+Imports WfpNGgen
 
 Partial Public Class F_RechJournal
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

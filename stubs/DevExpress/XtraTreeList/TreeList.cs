@@ -106,6 +106,8 @@ namespace DevExpress.XtraTreeList
         public void ClearNodes() { Nodes.Clear(); }
         /// <summary>The checked nodes, at every level.</summary>
         public List<TreeListNode> GetAllCheckedNodes() { return AllNodes().Where(n => n.Checked).ToList(); }
+        /// <summary>All nodes, depth first.</summary>
+        public List<TreeListNode> GetNodeList() { return AllNodes().ToList(); }
         public void UncheckAll() { foreach (var n in AllNodes()) n.Checked = false; }
         public void BestFitColumns() { foreach (var c in Columns) c.BestFit(); }
         public void ExpandAll() { base.ExpandAll(); }

@@ -5,6 +5,8 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemCalcEdit : RepositoryItemPopupBase
     {
             public event System.EventHandler ValueChanged;
+        public event DevExpress.XtraEditors.Controls.QueryProcessKeyEventHandler QueryProcessKey;
+        internal void RaiseQueryProcessKey(object sender, System.Windows.Forms.Keys keyData) { QueryProcessKey?.Invoke(sender, new DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs(keyData)); }
         internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
     }
 }
