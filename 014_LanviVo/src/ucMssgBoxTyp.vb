@@ -49,6 +49,7 @@ Public Enum ucMssgBoxTyp
     OK = Info
     ok_ = Info
     OKOnly = Info
+    Okay = Info
     mssgbtbOK = Fehler
     Info_OK = Info
     Information = Info

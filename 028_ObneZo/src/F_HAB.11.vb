@@ -11,7 +11,6 @@ Partial Public Class F_HAB
 
 #Region "Form Handling"
 
-    Private Property IdHabKopf As Integer
 
     ''' <summary>
     ''' A zero header ID means there is nothing to reset, so cancel simply closes the form.

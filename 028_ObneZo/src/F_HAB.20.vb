@@ -159,7 +159,7 @@ Partial Public Class F_HAB
             loaddx(gcHabdaten, bsiModel_SpaltenHabdaten.Name)
         End If
     End Sub
-    Private Sub rpgView_CaptionButtonClick(sender As Object, e As RibbonPageGroupEventArgs) Handles rpgView.CaptionButtonClick
+    Private Sub rpgView_CaptionButtonClick(sender As Object, e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles rpgView.CaptionButtonClick
         ' Links are cleared first so repeated clicks do not pile up entries. Tabs without column
         ' models leave without showing the popup.
         pmModelle.ClearLinks()

@@ -81,7 +81,7 @@ Partial Public Class F_HAB_Auftrag
     Private Sub EnableButtons(pValue As Boolean)
         ' The field group is editable only while not in view mode, the reverse of the Edit and
         ' Close buttons.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
         bbiBearbeiten.Enabled = pValue
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue

@@ -328,6 +328,58 @@ Partial Public Class F_HAB_Auftrag
         End If
     End Sub
 
+    ''' <summary>
+    ''' pColKey names the tab whose focused row gives the codes (LISTE, LOS, POLTER, STAMM); "" clears
+    ''' the codes before a grid is reloaded. The fields are left alone in edit mode.
+    ''' </summary>
+    Private Sub RefreshData(pColKey As String)
+        Select Case pColKey
+            Case "LISTE" : gvKopf_FocusedRowChanged(gvKopf, Nothing)
+            Case "LOS" : gvLosdaten_FocusedRowChanged(gvLosdaten, Nothing)
+            Case "POLTER" : gvPolterdaten_FocusedRowChanged(gvPolterdaten, Nothing)
+            Case "STAMM" : gvHabdaten_FocusedRowChanged(gvHabdaten, Nothing)
+            Case Else
+                If Not bbiClose.Enabled Then Exit Sub
+                For Each uch As ObraBex.ucHelp In {uchAuftrag_Kopf, uchObrinoMassnahme, uchBetriebsNr, uchProjekt, uchErlossGruppe, uchKostentrager}
+                    uch.ValueFill("", "", "")
+                Next
+        End Select
+    End Sub
+
+    Private Sub F_HAB_Auftrag_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The hint images of the codes are set once the form is on screen.
+        uchKlr_ValueChanged()
+    End Sub
+
+    Private Sub xtcMain_Click(sender As Object, e As EventArgs) Handles xtcMain.Click
+        ' A click on the tabs reloads the grid of the selected page, in view mode only.
+        If Not bbiClose.Enabled Then Exit Sub
+        RefreshSelectedTab_Grid()
+    End Sub
+
+    Private Sub uchKlr_ValueChanged() Handles uchBetriebsNr.ValueChanged, uchErlossGruppe.ValueChanged, uchKostentrager.ValueChanged, uchProjekt.ValueChanged
+        ' With order checking on, the image beside a code shows that the code is not linked to the chosen order.
+        ShowOrderHint(uchBetriebsNr, imgBetriebsNr, "T_KLR_BETRIEBSNR")
+        ShowOrderHint(uchErlossGruppe, imgErlossGruppe, "T_KLR_ERLOESGRUPPE")
+        ShowOrderHint(uchProjekt, imgProjekt, "T_KLR_PROJEKT")
+        ShowOrderHint(uchKostentrager, imgKostentrager, "T_KLR_KOSTENTRAEGER")
+    End Sub
+
+    Private Sub ShowOrderHint(uch As ObraBex.ucHelp, img As DevExpress.XtraEditors.PictureEdit, pTable As String)
+        Dim show As Boolean = False
+        If tsAuftragPrufung.Checked AndAlso uch.ValueID <> "" AndAlso uchAuftrag_Kopf.ValueID <> "" Then
+            show = C_Data.Table("SELECT ID_" & pTable & " FROM AUFTRAG_" & pTable & " WHERE ID_AUFTRAG_KOPF = @ID_AUFTRAG_KOPF AND ID_" & pTable & " = @ID",
+                                New Microsoft.Data.SqlClient.SqlParameter("@ID_AUFTRAG_KOPF", CInt(uchAuftrag_Kopf.ValueID)),
+                                New Microsoft.Data.SqlClient.SqlParameter("@ID", CInt(uch.ValueID))).Rows.Count = 0
+        End If
+        img.Visible = show
+    End Sub
+
+    Private Sub imgErlossGruppe_EditValueChanged(sender As Object, e As EventArgs) Handles imgErlossGruppe.EditValueChanged
+        ' A hint image without a picture is never shown.
+        If imgErlossGruppe.EditValue Is Nothing Then imgErlossGruppe.Visible = False
+    End Sub
+
     Private Sub gvKopf_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvKopf.FocusedRowChanged
         If gvKopf.FocusedRowHandle >= 0 Then FillCodes("HAB.ID_HAB_KOPF = 0" & IdHabKopf)
     End Sub

@@ -32,7 +32,7 @@ Partial Public Class F_HAB_Auftrag
     ''' Field initializers run before the constructor body, so these texts are loaded once per form
     ''' instance, before InitializeComponent builds the controls.
     ''' </summary>
-    ReadOnly colString As Collection = C_Loc.LoadColString(, "1041, 1042, 2936, 2937, 2938, 2939")
+    ReadOnly colString As Collection = C_Loc.LoadColString(0, "1041, 1042, 2936, 2937, 2938, 2939")
     ''' <summary>
     ''' The ID list is joined with &amp; into one comma-separated string. Each continued piece must
     ''' keep its trailing comma, or two IDs run together.

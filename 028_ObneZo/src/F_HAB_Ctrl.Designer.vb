@@ -24,57 +24,57 @@ Partial Class F_HAB_Ctrl
         Me.RibbonPageGroup1 = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()
         Me.RibbonStatusBar = New DevExpress.XtraBars.Ribbon.RibbonStatusBar()
         Me.gcKopf1 = New DevExpress.XtraEditors.GroupControl()
-        Me.uctName = New ObneZo.WfpControls.WfpText()
-        Me.uchFWJ = New ObneZo.WfpControls.WfpHelp()
-        Me.ucdHab = New ObneZo.WfpControls.WfpDate()
-        Me.ucdDU = New ObneZo.WfpControls.WfpDate()
-        Me.uchACL = New ObneZo.WfpControls.WfpHelp()
+        Me.uctName = New ObneZo.MidetorControls.MidetorText()
+        Me.uchFWJ = New ObneZo.MidetorControls.MidetorHelp()
+        Me.ucdHab = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdDU = New ObneZo.MidetorControls.MidetorDate()
+        Me.uchACL = New ObneZo.MidetorControls.MidetorHelp()
         Me.ucrBemerkungIntern = New DevExpress.XtraEditors.MemoEdit()
         Me.gcKopf2 = New DevExpress.XtraEditors.GroupControl()
-        Me.uchWaldbesitzer = New ObneZo.WfpControls.WfpHelp()
-        Me.uchZugangsart = New ObneZo.WfpControls.WfpHelp()
-        Me.uchLieferartVk = New ObneZo.WfpControls.WfpHelp()
-        Me.uchVertrag = New ObneZo.WfpControls.WfpHelp()
-        Me.uchAbfuhr = New ObneZo.WfpControls.WfpHelp()
-        Me.uctAbfOrtName = New ObneZo.WfpControls.WfpText()
-        Me.uchLieferartEk = New ObneZo.WfpControls.WfpHelp()
-        Me.uchObjekt = New ObneZo.WfpControls.WfpHelp()
-        Me.uchEinschlagsart = New ObneZo.WfpControls.WfpHelp()
-        Me.uctLagerort = New ObneZo.WfpControls.WfpText()
-        Me.uchRueckeart = New ObneZo.WfpControls.WfpHelp()
-        Me.uchProjekt = New ObneZo.WfpControls.WfpHelp()
+        Me.uchWaldbesitzer = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchZugangsart = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchLieferartVk = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchVertrag = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchAbfuhr = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uctAbfOrtName = New ObneZo.MidetorControls.MidetorText()
+        Me.uchLieferartEk = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchObjekt = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchEinschlagsart = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uctLagerort = New ObneZo.MidetorControls.MidetorText()
+        Me.uchRueckeart = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchProjekt = New ObneZo.MidetorControls.MidetorHelp()
         Me.ucrBemerkung = New DevExpress.XtraEditors.MemoEdit()
-        Me.ucdFreiDatum5 = New ObneZo.WfpControls.WfpDate()
-        Me.ucdFreiDatum4 = New ObneZo.WfpControls.WfpDate()
-        Me.ucdFreiDatum3 = New ObneZo.WfpControls.WfpDate()
-        Me.ucdFreiDatum2 = New ObneZo.WfpControls.WfpDate()
-        Me.ucdFreiDatum1 = New ObneZo.WfpControls.WfpDate()
-        Me.uchRelTable5 = New ObneZo.WfpControls.WfpHelp()
-        Me.uchRelTable4 = New ObneZo.WfpControls.WfpHelp()
-        Me.uchRelTable3 = New ObneZo.WfpControls.WfpHelp()
-        Me.uchRelTable2 = New ObneZo.WfpControls.WfpHelp()
-        Me.uchRelTable1 = New ObneZo.WfpControls.WfpHelp()
-        Me.ucnFreiNum5 = New ObneZo.WfpControls.WfpNumber()
-        Me.ucnFreiNum4 = New ObneZo.WfpControls.WfpNumber()
-        Me.ucnFreiNum3 = New ObneZo.WfpControls.WfpNumber()
-        Me.ucnFreiNum2 = New ObneZo.WfpControls.WfpNumber()
-        Me.ucnFreiNum1 = New ObneZo.WfpControls.WfpNumber()
-        Me.uctFreiText5 = New ObneZo.WfpControls.WfpText()
-        Me.uctFreiText4 = New ObneZo.WfpControls.WfpText()
-        Me.uctFreiText3 = New ObneZo.WfpControls.WfpText()
-        Me.uctFreiText2 = New ObneZo.WfpControls.WfpText()
-        Me.uctFreiText1 = New ObneZo.WfpControls.WfpText()
+        Me.ucdFreiDatum5 = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdFreiDatum4 = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdFreiDatum3 = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdFreiDatum2 = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdFreiDatum1 = New ObneZo.MidetorControls.MidetorDate()
+        Me.uchRelTable5 = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchRelTable4 = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchRelTable3 = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchRelTable2 = New ObneZo.MidetorControls.MidetorHelp()
+        Me.uchRelTable1 = New ObneZo.MidetorControls.MidetorHelp()
+        Me.ucnFreiNum5 = New ObneZo.MidetorControls.MidetorNumber()
+        Me.ucnFreiNum4 = New ObneZo.MidetorControls.MidetorNumber()
+        Me.ucnFreiNum3 = New ObneZo.MidetorControls.MidetorNumber()
+        Me.ucnFreiNum2 = New ObneZo.MidetorControls.MidetorNumber()
+        Me.ucnFreiNum1 = New ObneZo.MidetorControls.MidetorNumber()
+        Me.uctFreiText5 = New ObneZo.MidetorControls.MidetorText()
+        Me.uctFreiText4 = New ObneZo.MidetorControls.MidetorText()
+        Me.uctFreiText3 = New ObneZo.MidetorControls.MidetorText()
+        Me.uctFreiText2 = New ObneZo.MidetorControls.MidetorText()
+        Me.uctFreiText1 = New ObneZo.MidetorControls.MidetorText()
         Me.uccFreiBit5 = New DevExpress.XtraEditors.CheckEdit()
         Me.uccFreiBit4 = New DevExpress.XtraEditors.CheckEdit()
         Me.uccFreiBit3 = New DevExpress.XtraEditors.CheckEdit()
         Me.uccFreiBit2 = New DevExpress.XtraEditors.CheckEdit()
         Me.uccFreiBit1 = New DevExpress.XtraEditors.CheckEdit()
-        Me.ucdDatumGesperrt = New ObneZo.WfpControls.WfpDate()
-        Me.ucdDatumFreigabe = New ObneZo.WfpControls.WfpDate()
-        Me.uctAbgeschlName = New ObneZo.WfpControls.WfpText()
-        Me.ucdDatumAbgeschl = New ObneZo.WfpControls.WfpDate()
-        Me.uctGesperrtName = New ObneZo.WfpControls.WfpText()
-        Me.uctFreigabeName = New ObneZo.WfpControls.WfpText()
+        Me.ucdDatumGesperrt = New ObneZo.MidetorControls.MidetorDate()
+        Me.ucdDatumFreigabe = New ObneZo.MidetorControls.MidetorDate()
+        Me.uctAbgeschlName = New ObneZo.MidetorControls.MidetorText()
+        Me.ucdDatumAbgeschl = New ObneZo.MidetorControls.MidetorDate()
+        Me.uctGesperrtName = New ObneZo.MidetorControls.MidetorText()
+        Me.uctFreigabeName = New ObneZo.MidetorControls.MidetorText()
         CType(Me.RibbonControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.gcKopf1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcKopf1.SuspendLayout()
@@ -1049,55 +1049,55 @@ Partial Class F_HAB_Ctrl
     Friend WithEvents RibbonPageGroup1 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
     Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
     Friend WithEvents gcKopf1 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uctName As WfpControls.WfpText
-    Friend WithEvents uchFWJ As WfpControls.WfpHelp
-    Friend WithEvents ucdHab As WfpControls.WfpDate
-    Friend WithEvents ucdDU As WfpControls.WfpDate
-    Friend WithEvents uchACL As WfpControls.WfpHelp
+    Friend WithEvents uctName As MidetorControls.MidetorText
+    Friend WithEvents uchFWJ As MidetorControls.MidetorHelp
+    Friend WithEvents ucdHab As MidetorControls.MidetorDate
+    Friend WithEvents ucdDU As MidetorControls.MidetorDate
+    Friend WithEvents uchACL As MidetorControls.MidetorHelp
     Friend WithEvents ucrBemerkungIntern As DevExpress.XtraEditors.MemoEdit
     Friend WithEvents gcKopf2 As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents uchWaldbesitzer As WfpControls.WfpHelp
-    Friend WithEvents uchZugangsart As WfpControls.WfpHelp
-    Friend WithEvents uchLieferartVk As WfpControls.WfpHelp
-    Friend WithEvents uchVertrag As WfpControls.WfpHelp
-    Friend WithEvents uchAbfuhr As WfpControls.WfpHelp
-    Friend WithEvents uctAbfOrtName As WfpControls.WfpText
-    Friend WithEvents uchLieferartEk As WfpControls.WfpHelp
-    Friend WithEvents uchObjekt As WfpControls.WfpHelp
-    Friend WithEvents uchEinschlagsart As WfpControls.WfpHelp
-    Friend WithEvents uctLagerort As WfpControls.WfpText
-    Friend WithEvents uchRueckeart As WfpControls.WfpHelp
-    Friend WithEvents uchProjekt As WfpControls.WfpHelp
+    Friend WithEvents uchWaldbesitzer As MidetorControls.MidetorHelp
+    Friend WithEvents uchZugangsart As MidetorControls.MidetorHelp
+    Friend WithEvents uchLieferartVk As MidetorControls.MidetorHelp
+    Friend WithEvents uchVertrag As MidetorControls.MidetorHelp
+    Friend WithEvents uchAbfuhr As MidetorControls.MidetorHelp
+    Friend WithEvents uctAbfOrtName As MidetorControls.MidetorText
+    Friend WithEvents uchLieferartEk As MidetorControls.MidetorHelp
+    Friend WithEvents uchObjekt As MidetorControls.MidetorHelp
+    Friend WithEvents uchEinschlagsart As MidetorControls.MidetorHelp
+    Friend WithEvents uctLagerort As MidetorControls.MidetorText
+    Friend WithEvents uchRueckeart As MidetorControls.MidetorHelp
+    Friend WithEvents uchProjekt As MidetorControls.MidetorHelp
     Friend WithEvents ucrBemerkung As DevExpress.XtraEditors.MemoEdit
-    Friend WithEvents ucdFreiDatum5 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum4 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum3 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum2 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum1 As WfpControls.WfpDate
-    Friend WithEvents uchRelTable5 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable4 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable3 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable2 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable1 As WfpControls.WfpHelp
-    Friend WithEvents ucnFreiNum5 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum4 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum3 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum2 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum1 As WfpControls.WfpNumber
-    Friend WithEvents uctFreiText5 As WfpControls.WfpText
-    Friend WithEvents uctFreiText4 As WfpControls.WfpText
-    Friend WithEvents uctFreiText3 As WfpControls.WfpText
-    Friend WithEvents uctFreiText2 As WfpControls.WfpText
-    Friend WithEvents uctFreiText1 As WfpControls.WfpText
+    Friend WithEvents ucdFreiDatum5 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum4 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum3 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum2 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum1 As MidetorControls.MidetorDate
+    Friend WithEvents uchRelTable5 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable4 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable3 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable2 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable1 As MidetorControls.MidetorHelp
+    Friend WithEvents ucnFreiNum5 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum4 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum3 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum2 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum1 As MidetorControls.MidetorNumber
+    Friend WithEvents uctFreiText5 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText4 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText3 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText2 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText1 As MidetorControls.MidetorText
     Friend WithEvents uccFreiBit5 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit4 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit3 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit2 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit1 As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents ucdDatumGesperrt As WfpControls.WfpDate
-    Friend WithEvents ucdDatumFreigabe As WfpControls.WfpDate
-    Friend WithEvents uctAbgeschlName As WfpControls.WfpText
-    Friend WithEvents ucdDatumAbgeschl As WfpControls.WfpDate
-    Friend WithEvents uctGesperrtName As WfpControls.WfpText
-    Friend WithEvents uctFreigabeName As WfpControls.WfpText
+    Friend WithEvents ucdDatumGesperrt As MidetorControls.MidetorDate
+    Friend WithEvents ucdDatumFreigabe As MidetorControls.MidetorDate
+    Friend WithEvents uctAbgeschlName As MidetorControls.MidetorText
+    Friend WithEvents ucdDatumAbgeschl As MidetorControls.MidetorDate
+    Friend WithEvents uctGesperrtName As MidetorControls.MidetorText
+    Friend WithEvents uctFreigabeName As MidetorControls.MidetorText
 End Class

@@ -6,56 +6,56 @@ Partial Class F_HAB_NEW2
     Friend WithEvents RibbonPageGroup1 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
     Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
     Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents uctName As ObneZo.WfpControls.WfpText
-    Friend WithEvents uchFWJ As WfpControls.WfpHelp
-    Friend WithEvents ucdHab As WfpControls.WfpDate
-    Friend WithEvents ucdDU As WfpControls.WfpDate
-    Friend WithEvents uchACL As WfpControls.WfpHelp
+    Friend WithEvents uctName As ObneZo.MidetorControls.MidetorText
+    Friend WithEvents uchFWJ As MidetorControls.MidetorHelp
+    Friend WithEvents ucdHab As MidetorControls.MidetorDate
+    Friend WithEvents ucdDU As MidetorControls.MidetorDate
+    Friend WithEvents uchACL As MidetorControls.MidetorHelp
     Friend WithEvents ucrBemerkungIntern As DevExpress.XtraEditors.MemoEdit
-    Friend WithEvents uchWaldbesitzer As WfpControls.WfpHelp
-    Friend WithEvents uchZugangsart As WfpControls.WfpHelp
-    Friend WithEvents uchLieferartVk As WfpControls.WfpHelp
-    Friend WithEvents uchVertrag As WfpControls.WfpHelp
-    Friend WithEvents uchAbfuhr As WfpControls.WfpHelp
-    Friend WithEvents uctAbfOrtName As WfpControls.WfpText
-    Friend WithEvents uchLieferartEk As WfpControls.WfpHelp
-    Friend WithEvents uchObjekt As WfpControls.WfpHelp
-    Friend WithEvents uchEinschlagsart As WfpControls.WfpHelp
-    Friend WithEvents uctLagerort As WfpControls.WfpText
-    Friend WithEvents uchRueckeart As WfpControls.WfpHelp
-    Friend WithEvents uchProjekt As WfpControls.WfpHelp
+    Friend WithEvents uchWaldbesitzer As MidetorControls.MidetorHelp
+    Friend WithEvents uchZugangsart As MidetorControls.MidetorHelp
+    Friend WithEvents uchLieferartVk As MidetorControls.MidetorHelp
+    Friend WithEvents uchVertrag As MidetorControls.MidetorHelp
+    Friend WithEvents uchAbfuhr As MidetorControls.MidetorHelp
+    Friend WithEvents uctAbfOrtName As MidetorControls.MidetorText
+    Friend WithEvents uchLieferartEk As MidetorControls.MidetorHelp
+    Friend WithEvents uchObjekt As MidetorControls.MidetorHelp
+    Friend WithEvents uchEinschlagsart As MidetorControls.MidetorHelp
+    Friend WithEvents uctLagerort As MidetorControls.MidetorText
+    Friend WithEvents uchRueckeart As MidetorControls.MidetorHelp
+    Friend WithEvents uchProjekt As MidetorControls.MidetorHelp
     Friend WithEvents ucrBemerkung As DevExpress.XtraEditors.MemoEdit
-    Friend WithEvents ucdDatumGesperrt As WfpControls.WfpDate
-    Friend WithEvents ucdDatumFreigabe As WfpControls.WfpDate
-    Friend WithEvents uctAbgeschlName As WfpControls.WfpText
-    Friend WithEvents ucdDatumAbgeschl As WfpControls.WfpDate
-    Friend WithEvents uctGesperrtName As WfpControls.WfpText
-    Friend WithEvents uctFreigabeName As WfpControls.WfpText
-    Friend WithEvents uchRelTable5 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable4 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable3 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable2 As WfpControls.WfpHelp
-    Friend WithEvents uchRelTable1 As WfpControls.WfpHelp
-    Friend WithEvents ucdFreiDatum5 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum4 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum3 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum2 As WfpControls.WfpDate
-    Friend WithEvents ucdFreiDatum1 As WfpControls.WfpDate
-    Friend WithEvents ucnFreiNum5 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum4 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum3 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum2 As WfpControls.WfpNumber
-    Friend WithEvents ucnFreiNum1 As WfpControls.WfpNumber
+    Friend WithEvents ucdDatumGesperrt As MidetorControls.MidetorDate
+    Friend WithEvents ucdDatumFreigabe As MidetorControls.MidetorDate
+    Friend WithEvents uctAbgeschlName As MidetorControls.MidetorText
+    Friend WithEvents ucdDatumAbgeschl As MidetorControls.MidetorDate
+    Friend WithEvents uctGesperrtName As MidetorControls.MidetorText
+    Friend WithEvents uctFreigabeName As MidetorControls.MidetorText
+    Friend WithEvents uchRelTable5 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable4 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable3 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable2 As MidetorControls.MidetorHelp
+    Friend WithEvents uchRelTable1 As MidetorControls.MidetorHelp
+    Friend WithEvents ucdFreiDatum5 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum4 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum3 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum2 As MidetorControls.MidetorDate
+    Friend WithEvents ucdFreiDatum1 As MidetorControls.MidetorDate
+    Friend WithEvents ucnFreiNum5 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum4 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum3 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum2 As MidetorControls.MidetorNumber
+    Friend WithEvents ucnFreiNum1 As MidetorControls.MidetorNumber
     Friend WithEvents uccFreiBit5 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit4 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit3 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit2 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents uccFreiBit1 As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents uctFreiText5 As WfpControls.WfpText
-    Friend WithEvents uctFreiText4 As WfpControls.WfpText
-    Friend WithEvents uctFreiText3 As WfpControls.WfpText
-    Friend WithEvents uctFreiText2 As WfpControls.WfpText
-    Friend WithEvents uctFreiText1 As WfpControls.WfpText
+    Friend WithEvents uctFreiText5 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText4 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText3 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText2 As MidetorControls.MidetorText
+    Friend WithEvents uctFreiText1 As MidetorControls.MidetorText
     Friend WithEvents LayoutConverter1 As DevExpress.XtraLayout.Converter.LayoutConverter
     Friend WithEvents F_HAB_NEW2LayoutControl1ConvertedLayout As DevExpress.XtraLayout.LayoutControl
     Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup

@@ -1,4 +1,4 @@
-Imports ObneZo.WfpControls
+Imports ObneZo.MidetorControls
 Imports DevExpress.XtraEditors.Repository
 
 Partial Public Class F_HAB_NEW2
@@ -12,7 +12,7 @@ Partial Public Class F_HAB_NEW2
         Dim ctrls As New List(Of Control)
         ' ToList takes a snapshot, so the recursive query runs once rather than on each
         ' enumeration.
-        ctrls.AddRange(GetAllControls(Me, GetType(ObneZo.WfpControls.WfpText)).ToList)
+        ctrls.AddRange(GetAllControls(Me, GetType(ObneZo.MidetorControls.MidetorText)).ToList)
         For Each ctrl In ctrls
             ' The filter admits only controls whose exact type is WfpText, so this conversion
             ' cannot fail.

@@ -18,7 +18,7 @@ Partial Public Class F_HAB
 
     Private cl_Menge As New c_HAB_UFakt
     Private cl_ColumnCaptionHab As New C_ColumnCaptionHab
-    Private cl_HabDll As New MidetorNGcHAB.C_hab
+    Private cl_HabDll As New WfpTimber.TimberCalculator
 
     Dim _IdHabKopf As Integer = 0
     Dim bolChange As Boolean = False

@@ -347,7 +347,7 @@ Public Class c_HAB_UFakt
                                pID_Gkl As String, pID_Rindenkennz As String, pLaenge As String, pTrocken As String, pMenge_Atto As String, pKubatur As String, pMenge As String) As String
 
         Dim retval As String
-        Dim clsBl As New WfpNGcHAB.C_hab
+        Dim clsBl As New WfpTimber.TimberCalculator
 
         For i = 0 To alMem.Count - 1
             If alMem(i)(1) = pID_ME AndAlso

@@ -219,7 +219,7 @@ Partial Public Class ucHabHDS
         ' reach this object.
         clItemHDS = New C_ItemHDS(IdHabKopf)
         cl_Menge = New c_HAB_UFakt
-        cl_HabDll = New WfpNGcHAB.C_hab
+        cl_HabDll = New WfpTimber.TimberCalculator
         'Col
         ColString = C_Loc.LoadColString(0, "1431,641,642", "")
         ' The label text is loaded by message key when Run executes, not at design time.

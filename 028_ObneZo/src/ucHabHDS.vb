@@ -37,7 +37,7 @@ Partial Public Class ucHabHDS
     ' Klassen
     Private clItemHDS As C_ItemHDS
     Private cl_Menge As c_HAB_UFakt
-    Private cl_HabDll As WfpNGcHAB.C_hab
+    Private cl_HabDll As WfpTimber.TimberCalculator
     ' Datentabellen
     Private dtCursor As DataTable
     Private dtFelder As DataTable

@@ -12,6 +12,16 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>Raised when the image changes.</summary>
         public event EventHandler EditValueChanged;
+        /// <summary>Raised before the context menu opens (the stand-in's menu starts empty; the handler may fill it).</summary>
+        public event DevExpress.XtraEditors.Events.PopupMenuShowingEventHandler PopupMenuShowing;
+        protected override void OnMouseUp(MouseEventArgs e)
+        {
+            base.OnMouseUp(e);
+            if (e.Button != MouseButtons.Right || PopupMenuShowing == null) return;
+            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(new DevExpress.Utils.Menu.DXPopupMenu(), e.Location);
+            PopupMenuShowing(this, a);
+            if (!a.Cancel) a.PopupMenu.ShowPopup(this, e.Location);
+        }
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>

@@ -14,5 +14,7 @@ namespace DevExpress.XtraEditors
         public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         /// <summary>The images that HTML text of the form names (kept; no HTML is drawn).</summary>
         public object HtmlImages { get; set; }
+        /// <summary>When the form is shown (a derived form may say AfterInitialization; the stand-in shows it as Form does).</summary>
+        protected virtual FormShowMode ShowMode => FormShowMode.Default;
     }
 }

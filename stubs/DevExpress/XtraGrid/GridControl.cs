@@ -160,6 +160,12 @@ namespace DevExpress.XtraGrid
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
+            if (row < view.RowCount && view is GridView)
+            {
+                int cx = 0; GridColumn cell = null;
+                foreach (var c in view.VisibleColumns) { if (e.X < cx + c.Width) { cell = c; break; } cx += c.Width; }
+                if (cell != null) { view.FocusedColumn = cell; ((GridView)view).RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell, view.GetRowCellValue(row, cell))); }
+            }
         }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }

@@ -8,6 +8,10 @@ namespace DevExpress.Utils.Menu
         public DXMenuItem() { }
         public DXMenuItem(string caption) { Caption = caption; }
         public DXMenuItem(string caption, EventHandler click) : this(caption) { if (click != null) Click += click; }
+        public DXMenuItem(string caption, EventHandler click, DevExpress.Utils.Svg.SvgImage svgImage) : this(caption, click) { SvgImage = svgImage; }
+        public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
+        public DXMenuItem(string caption, EventHandler click, int imageIndex) : this(caption, click) { ImageIndex = imageIndex; }
+        public int ImageIndex { get; set; } = -1;
 
         public string Caption { get; set; } = "";
         public object Tag { get; set; }

@@ -19,7 +19,16 @@ namespace DevExpress.XtraEditors.Repository
         public bool AllowFocused { get; set; } = true;
         public bool AllowMouseWheel { get; set; } = true;
         /// <summary>The editor these settings belong to, or Nothing for a stand-alone item.</summary>
-        protected internal System.Windows.Forms.Control OwnerEdit { get; internal set; }
+        protected internal System.Windows.Forms.Control OwnerEdit
+        {
+            get { return ownerEdit; }
+            internal set { ownerEdit = value; if (value == null) return; value.DoubleClick += (s, e) => DoubleClick?.Invoke(s, e); value.KeyUp += (s, e) => KeyUp?.Invoke(s, e); value.Validating += (s, e) => Validating?.Invoke(s, e); }
+        }
+        System.Windows.Forms.Control ownerEdit;
+        /// <summary>Raised from the editor that uses these settings.</summary>
+        public event EventHandler DoubleClick;
+        public event KeyEventHandler KeyUp;
+        public event CancelEventHandler Validating;
         public virtual bool ReadOnly { get; set; }
         public ExportMode ExportMode { get; set; }
         public bool AllowHtmlDraw { get; set; }

@@ -31,6 +31,8 @@ namespace DevExpress.XtraGrid.Columns
             }
         }
         public string GetCaption() { return caption != "" ? caption : FieldName; }
+        /// <summary>The caption the customization form's search matches (kept).</summary>
+        public string CustomizationSearchCaption { get; set; } = "";
 
         public int ColumnHandle { get { return AbsoluteIndex; } }
         public int AbsoluteIndex { get { return View == null ? -1 : View.Columns.IndexOf(this); } }

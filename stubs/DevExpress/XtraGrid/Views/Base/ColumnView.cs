@@ -113,10 +113,14 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             if (column == null) return "";
             var value = GetRowCellValue(rowHandle, column);
-            if (column.ColumnEdit != null && column.DisplayFormat.FormatType == DevExpress.Utils.FormatType.None)
-                return column.ColumnEdit.GetDisplayText(value);
-            return column.DisplayFormat.GetDisplayText(value);
+            var text = column.ColumnEdit != null && column.DisplayFormat.FormatType == DevExpress.Utils.FormatType.None ? column.ColumnEdit.GetDisplayText(value) : column.DisplayFormat.GetDisplayText(value);
+            if (CustomColumnDisplayText == null) return text;
+            var e = new CustomColumnDisplayTextEventArgs(column, value, text, rowHandle);
+            CustomColumnDisplayText(this, e);
+            return e.DisplayText;
         }
+        /// <summary>Raised for each cell text the view gives; the handler may change DisplayText.</summary>
+        public event CustomColumnDisplayTextEventHandler CustomColumnDisplayText;
         /// <summary>The view as text: the visible columns' captions, then one line a row of their display texts.</summary>
         public List<string> GetTextLines(string separator)
         {
@@ -230,7 +234,13 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>The selection is the focused row (one row, when there are rows); GridView adds multi-select.</summary>
         public int SelectedRowsCount { get { return GetSelectedRows().Length; } }
         public virtual int[] GetSelectedRows() { return IsValidRowHandle(FocusedRowHandle) ? new[] { FocusedRowHandle } : new int[0]; }
-        public GridColumn FocusedColumn { get; set; }
+        GridColumn focusedColumn;
+        public GridColumn FocusedColumn
+        {
+            get { return focusedColumn; }
+            set { if (value == focusedColumn) return; var prev = focusedColumn; focusedColumn = value; FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(prev, value)); }
+        }
+        public event FocusedColumnChangedEventHandler FocusedColumnChanged;
 
         public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }
         public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }

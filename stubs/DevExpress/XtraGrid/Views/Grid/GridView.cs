@@ -71,6 +71,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
+        public event RowCellClickEventHandler RowCellClick;
+        internal void RaiseRowCellClick(RowCellClickEventArgs e) { RowCellClick?.Invoke(this, e); }
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
