@@ -954,7 +954,7 @@ Public Class ucControlsPolter
 
     End Sub
 
-    Private Sub pictureEdit_PopupMenuShowing(sender As Object, e As PopupMenuShowingEventArgs) Handles pePolterDoc.PopupMenuShowing
+    Private Sub pictureEdit_PopupMenuShowing(sender As Object, e As DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs) Handles pePolterDoc.PopupMenuShowing
         If e.PopupMenu Is Nothing Then Return
         With e.PopupMenu
 

@@ -1,6 +1,5 @@
 Imports ObneZo.C_hab
 Imports ObneZo.C_hab_Log
-Imports ObneZo.IHabTabControls
 Imports LanreTo
 Imports WfpNGgen
 Imports WfpNGgen.C_GenOld

@@ -6,6 +6,17 @@ namespace DevExpress.XtraBars.Docking2010.Views
     {
         public BaseView() { }
         public BaseView(System.ComponentModel.IContainer container) { container?.Add(this); }
-        internal virtual void Build(System.Windows.Forms.Control container) { }
+        internal virtual void Build(System.Windows.Forms.Control container)
+        {
+            container.MouseUp += (s, e) =>
+            {
+                if (e.Button != System.Windows.Forms.MouseButtons.Right || PopupMenuShowing == null) return;
+                var a = new PopupMenuShowingEventArgs(new DevExpress.Utils.Menu.DXPopupMenu(), e.Location);
+                PopupMenuShowing(this, a);
+                if (!a.Cancel) a.Menu.ShowPopup(container, e.Location);
+            };
+        }
+        /// <summary>Raised before the view's context menu opens (from a right click in the manager's container).</summary>
+        public event PopupMenuShowingEventHandler PopupMenuShowing;
     }
 }

@@ -34,6 +34,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             for (int r = 0; r < rows; r++) table.RowStyles.Add(new RowStyle(SizeType.Percent, 100f / rows));
             container.Controls.Add(table);
             table.BringToFront();
+            base.Build(table);
             foreach (var d in Documents)
             {
                 var e = new QueryControlEventArgs(d);
