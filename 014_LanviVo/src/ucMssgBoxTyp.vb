@@ -114,4 +114,38 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
     ScreenFehler = Fehler
+    ''' <summary>
+    ''' Names 028's interface forms (logistics, CIM, OBRINO) pass: error, info, yes/no and yes/no/cancel boxes.
+    ''' </summary>
+    Achtung_OK = Fehler
+    Alarm = Fehler
+    Ausrufungszeichen = Fehler
+    Critical_OK = Fehler
+    E = Fehler
+    ErrorOK = Fehler
+    Exception = Fehler
+    FehlerAbbruch = Fehler
+    FehlerOkAnzeigen = Fehler
+    MssgWarning = Fehler
+    ThrowError = Fehler
+    Warningo = Fehler
+    mbIconStop = Fehler
+    ucExclamation_OK = Fehler
+    ucMsgX = Fehler
+    ucOK_Tmi = Fehler
+    Hinweis_Ok = Info
+    InfoOkAnzeigen = Info
+    Information_OK = Info
+    mbIconInformation = Info
+    ucInfo = Info
+    ucOkOnly = Info
+    Frage_JaNein = Sicher
+    JaNeinFrage = Sicher
+    SicherJaNein = Sicher
+    YN = Sicher
+    Yes_No = Sicher
+    mbYesNo = Sicher
+    ucYesNo = Sicher
+    JaNeinAbbrechen = SicherAbrech
+    JaNeinAbbruch = SicherAbrech
 End Enum

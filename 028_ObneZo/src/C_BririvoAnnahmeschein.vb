@@ -7,6 +7,7 @@ Imports MidetorLocCore
 Imports SoltaRo
 Imports MidetorNGgen
 Imports DevExpress.XtraBars.Ribbon
+Imports WfpNGgen
 
 Public Class C_BririvoAnnahmeschein
 

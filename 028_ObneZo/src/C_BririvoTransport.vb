@@ -24,6 +24,7 @@ Imports LanreTo
 Imports CalneRio
 Imports MidetorNGgen
 Imports MidetorNGrep
+Imports WfpNGgen
 
 Public Class C_BririvoTransport
     ''' <summary>

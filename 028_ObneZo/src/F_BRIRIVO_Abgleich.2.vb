@@ -11,6 +11,8 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Columns
+Imports LanviVo.C_Position
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_BRIRIVO_Abgleich
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -15,6 +15,7 @@ Imports DevExpress.XtraScheduler.Handlers
 Imports MidetorNGgen.C_DataAccesModulFilter
 Imports DevExpress.XtraLayout
 Imports MidetorNGgen.C_Mail
+Imports WfpNGgen.C_Selection
 
 Partial Public Class F_BRIRIVO_Abgleich
     Inherits RibbonForm

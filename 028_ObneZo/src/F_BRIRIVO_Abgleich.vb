@@ -3,6 +3,7 @@ Imports ObneZo.Globals.C_Globals
 Imports ObneZo.Globals.C_User
 Imports ObneZo.Globals.C_NG_User
 Imports ObneZo.C_Global_Functions
+Imports WfpLocCore.C_Loc
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class F_BRIRIVO_Abgleich

@@ -5,6 +5,11 @@ Imports MidetorLocCore
 Imports DorlaVex
 Imports CalneRio
 Imports SoltaRo
+Imports DorlaVex.C_Data
+Imports JalviVia.C_Layout
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
+Imports WfpLocCore.C_Loc
 Partial Public Class F_BRIRIVO_Anliefer_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -7,6 +7,7 @@ Imports DorlaVex
 Imports DevExpress.XtraBars
 Imports MidetorNGrep
 Imports DevExpress.XtraReports.UI
+Imports LanviVo.C_MssgBox
 
 Partial Public Class F_BRIRIVO_Annahmeschein
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -8,6 +8,7 @@ Imports WfpLocCore
 Imports SoltaRo
 Imports CalneRio
 Imports JaldeRio
+Imports DorlaVex.C_Data
 
 Partial Public Class F_BRIRIVO_BM_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -19,6 +19,10 @@ Imports MidetorLocCore
 Imports LanreTo.C_Masterdata
 Imports LanreTo.C_Error
 Imports LanviVo
+Imports DorlaVex.C_Data
+Imports LanviVo.C_MssgBox
+Imports LanviVo.C_Position
+Imports WfpLocCore.C_Loc
 
 
 Partial Public Class F_BRIRIVO_EmailSend

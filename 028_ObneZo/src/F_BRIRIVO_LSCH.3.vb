@@ -17,6 +17,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 Imports DevExpress.AIIntegration
 Imports DevExpress.Utils
+Imports SoltaRo
 
 Partial Public Class F_BRIRIVO_LSCH
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -10,6 +10,7 @@ Imports JaldeRio
 Imports JaldeRio.C_ComStundeLager
 Imports JaldeRio.GenClass
 Imports JaldeRio.C_StoredProcedures
+Imports WfpLocCore.C_Loc
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class F_BRIRIVO_LSCH

@@ -3,6 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports MidetorLocCore.C_Loc
 Imports LanviVo.C_Position
 Imports CalneRio
+Imports WfpLocCore.C_Loc
 
 Partial Public Class F_BRIRIVO_Lieferschein_Suchen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

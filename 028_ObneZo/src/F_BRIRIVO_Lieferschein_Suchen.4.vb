@@ -7,6 +7,8 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 Imports DevExpress.XtraGrid
 Imports WfpNGgen
+Imports DorlaVex.C_Data
+Imports WfpNGgen.C_Selection
 
 Partial Public Class F_BRIRIVO_Lieferschein_Suchen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -4,6 +4,8 @@ Imports LanviVo
 Imports CalbeTra
 Imports DorlaVex
 Imports CalneRio
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Position
 
 Partial Class F_BRIRIVO_TA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -3,6 +3,7 @@ Imports ObraBex
 Imports LanviVo
 Imports CalneRio
 Imports MidetorNGgen
+Imports WfpNGgen
 
 Partial Public Class F_BRIRIVO_TA_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

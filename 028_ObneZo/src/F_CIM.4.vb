@@ -4,6 +4,7 @@ Imports DorlaVex
 Imports LanreTo
 Imports CalneRio.C_Uni
 Imports MidetorNGgen
+Imports WfpNGgen
 Partial Public Class F_CIM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

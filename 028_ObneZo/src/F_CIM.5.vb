@@ -6,6 +6,7 @@ Imports MidetorNGgen.C_Selection
 Imports CalneRio
 Imports CalbeTra
 Imports JalviVia
+Imports WfpNGgen.C_Selection
 
 Partial Class F_CIM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

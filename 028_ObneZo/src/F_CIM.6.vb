@@ -3,6 +3,7 @@ Imports DorlaVex
 Imports JalviVia.C_GridDX
 Imports MidetorNGgen.C_Selection
 Imports LanreTo.C_AppSettings
+Imports WfpNGgen.C_Selection
 
 Partial Public Class F_CIM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

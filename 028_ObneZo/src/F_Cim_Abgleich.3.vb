@@ -12,6 +12,7 @@ Imports ValvaLia
 Imports DorlaVex
 Imports MidetorNGgen
 Imports MidetorNGrep
+Imports WfpNGgen
 
 
 Partial Public Class F_CIM_Abgleich

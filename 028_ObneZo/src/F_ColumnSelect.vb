@@ -8,6 +8,7 @@ Imports CalneRio
 Imports MidetorNGgen
 Imports MidetorLocCore
 Imports LanviVo
+Imports WfpNGgen
 
 Public Class F_ColumnSelect
     Public Function Run(NodeTag As String, ByRef arlID As System.Collections.ArrayList) As Boolean

@@ -17,6 +17,10 @@ Imports LanreTo
 Imports CalneRio
 Imports JaldeRio
 Imports MidetorNGrep
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Comm
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
 
 
 Partial Public Class ucBRIRIVO_ControlsLSCH

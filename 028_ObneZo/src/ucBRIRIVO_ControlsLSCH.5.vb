@@ -13,6 +13,7 @@ Imports DevExpress.XtraBars
 Imports LanreTo
 Imports System.Collections.Generic
 Imports System.Globalization
+Imports DorlaVex.C_Data
 
 Partial Public Class ucBRIRIVO_ControlsLSCH
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -1,6 +1,7 @@
 Imports MidetorNGgen
 Imports LanviVo
 Imports CalneRio
+Imports WfpNGgen
 Partial Public Class ucBRIRIVO_ControlsLSCH
     Inherits DevExpress.XtraEditors.XtraUserControl
 

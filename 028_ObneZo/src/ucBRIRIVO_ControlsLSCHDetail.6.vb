@@ -18,6 +18,7 @@ Imports MidetorNGrep.CreateReports
 
 Imports ReportWKL101 = MidetorNGrep.WKL101
 Imports JalviVia
+Imports WfpNGgen
 
 
 Partial Public Class ucBRIRIVO_ControlsLSCHDetail

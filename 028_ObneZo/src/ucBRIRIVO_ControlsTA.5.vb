@@ -1,6 +1,7 @@
 Imports DorlaVex
 Imports GalleZa
 Imports LanviVo
+Imports DorlaVex.C_Data
 
 Partial Public Class ucBRIRIVO_ControlsTA
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -12,6 +12,8 @@ Imports MidetorNGgen.C_Selection
 Imports MidetorNGgen
 Imports CalneRio
 Imports GalleZa
+Imports WfpNGgen
+Imports WfpNGgen.C_Selection
 
 Partial Public Class ucBRIRIVO_ControlsTA
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -1,6 +1,7 @@
 Imports CalneRio
 Imports LanviVo.C_Comm
 Imports MidetorNGgen.C_Selection
+Imports WfpNGgen.C_Selection
 
 
 Partial Public Class ucBRIRIVO_ControlsTA

@@ -5,6 +5,7 @@ Imports LanreTo.C_Comm
 Imports DevExpress.XtraEditors
 Imports JalviVia
 Imports ObneZo.SoltaRo
+Imports SoltaRo
 
 Partial Public Class ucBRIRIVO_ControlsTA
     Inherits DevExpress.XtraEditors.XtraUserControl

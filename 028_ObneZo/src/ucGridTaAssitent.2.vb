@@ -23,6 +23,7 @@ Imports DorlaVex.C_Data
 Imports CalneRio.Cform_DeveloperController
 Imports CalneRio.Cform_DeveloperController.ref_Developer
 Imports ObraBex.ControlRefText
+Imports DorlaVex
 
 Partial Public Class ucGridTaAssitent
     Inherits XtraUserControl

@@ -5,6 +5,7 @@ Imports DevExpress.Utils.Svg
 Imports LanviVo
 Imports DorlaVex
 Imports MidetorNGgen
+Imports WfpNGgen
 Partial Public Class ucGridTaAssitent
     Inherits DevExpress.XtraEditors.XtraUserControl
 

@@ -12,6 +12,8 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>Raised when the image changes.</summary>
         public event EventHandler EditValueChanged;
+        /// <summary>Declared for handlers; the stand-in shows no context menu of its own.</summary>
+        public event DevExpress.XtraEditors.Events.PopupMenuShowingEventHandler PopupMenuShowing;
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>

@@ -32,6 +32,9 @@ namespace DevExpress.XtraNavBar
         public event EventHandler<NavBarGroupEventArgs> GroupExpanded;
         /// <summary>Raised when a link is pressed (links are not drawn by the stand-in).</summary>
         public event EventHandler<NavBarLinkEventArgs> LinkPressed;
+        /// <summary>Raised when something is dropped on the control: into the active group, appended (insert position -1).</summary>
+        public event DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventHandler NavDragDrop;
+        public NavBarControl() { DragDrop += (s, e) => NavDragDrop?.Invoke(this, new DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs(e, ActiveGroup, -1)); }
         public void BeginInit() { }
         public void EndInit() { ActiveGroup = activeGroup; }
     }

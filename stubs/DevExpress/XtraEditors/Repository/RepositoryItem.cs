@@ -26,6 +26,10 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         public event EventHandler EditValueChanged;
+        /// <summary>Declared for handlers of in-place editors; the stand-in grid edits no cells in place and raises none of these.</summary>
+        public event EventHandler DoubleClick;
+        public event KeyEventHandler KeyUp;
+        public event CancelEventHandler Validating;
         internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }

@@ -1,0 +1,10 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs.
+namespace DevExpress.XtraEditors.Events
+{
+    public class PopupMenuShowingEventArgs : System.ComponentModel.CancelEventArgs
+    {
+        public PopupMenuShowingEventArgs(DevExpress.Utils.Menu.DXPopupMenu menu) { Menu = menu; }
+        public DevExpress.Utils.Menu.DXPopupMenu Menu { get; private set; }
+        public bool RestoreMenu { get; set; }
+    }
+}
