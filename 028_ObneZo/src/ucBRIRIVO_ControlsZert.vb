@@ -58,7 +58,7 @@ Public Class ucBRIRIVO_ControlsZert
         EnableButtons(True)
         RefreshGrid()
         ' Columns are auto-sized only when no saved layout was loaded.
-        If LanviVo.C_Position.LoadUctDX(Me, Me.gcZert) = False Then
+        If LanviVo.C_Position.LoadUctDX(Me, {Me.gcZert}) = False Then
             Me.gvZert.BestFitColumns()
         End If
     End Sub
@@ -89,7 +89,7 @@ Public Class ucBRIRIVO_ControlsZert
     End Sub
 
     Public Function Close() As Boolean
-        LanviVo.C_Position.SaveUctDX(Me, Me.gcZert)
+        LanviVo.C_Position.SaveUctDX(Me, {Me.gcZert})
         Return True
     End Function
 

@@ -7,6 +7,8 @@ namespace DevExpress.XtraBars
     {
         public BarManagerCategory() { }
         public BarManagerCategory(string name) { Name = name; }
+        public BarManagerCategory(string name, Guid guid) { Name = name; Guid = guid; }
+        public Guid Guid { get; set; }
         public string Name { get; set; } = "";
     }
 }

@@ -22,6 +22,7 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearancePressed { get; private set; }
         public ImageLocation ImageLocation { get; set; }
         public string ToolTip { get; set; }
+        public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public bool AllowFocus { get { return GetStyle(ControlStyles.Selectable); } set { SetStyle(ControlStyles.Selectable, value); } }
     }
 }

@@ -6,6 +6,7 @@ namespace DevExpress.XtraNavBar
     public class NavBarGroup : Component
     {
         public NavBarGroup() { ItemLinks = new NavBarItemLinkCollection(this); }
+        public NavBarGroup(string caption) : this() { Caption = caption; }
         public NavBarItemLinkCollection ItemLinks { get; }
         public int SelectedLinkIndex { get; set; } = -1;
         public NavBarItemLink SelectedLink { get { return SelectedLinkIndex >= 0 && SelectedLinkIndex < ItemLinks.Count ? ItemLinks[SelectedLinkIndex] : null; } }

@@ -12,6 +12,7 @@ namespace DevExpress.XtraNavBar
         public string Name { get; set; } = "";
         public string Caption { get; set; } = "";
         public object Tag { get; set; }
+        public string Hint { get; set; } = "";
         public bool Enabled { get; set; } = true;
         public bool Visible { get; set; } = true;
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();

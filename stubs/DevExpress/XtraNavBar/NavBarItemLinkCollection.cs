@@ -8,6 +8,7 @@ namespace DevExpress.XtraNavBar
         readonly NavBarGroup group;
         public NavBarItemLinkCollection(NavBarGroup group) { this.group = group; }
         public NavBarItemLink Add(NavBarItem item) { var link = new NavBarItemLink(item); Add(link); return link; }
+        public NavBarItemLink Insert(int index, NavBarItem item) { var link = new NavBarItemLink(item); Insert(index, link); return link; }
         public void AddRange(NavBarItemLink[] links) { foreach (var l in links) Add(l); }
         protected override void InsertItem(int index, NavBarItemLink item) { item.Group = group; base.InsertItem(index, item); }
     }

@@ -47,6 +47,7 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
         public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
+        public BarManagerCategoryCollection Categories { get; } = new BarManagerCategoryCollection();
         RibbonPage selectedPage;
         public event RibbonPageChangingEventHandler SelectedPageChanging;
         /// <summary>The page shown (the first page until one is chosen); SelectedPageChanging can refuse a change, SelectedPageChanged follows one.</summary>

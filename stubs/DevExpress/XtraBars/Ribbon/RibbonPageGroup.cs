@@ -10,6 +10,7 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
         public bool AllowMinimize { get; set; } = true;
+        public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public bool ShowCaptionButton { get; set; } = true;
         public bool AllowTextClipping { get; set; } = true;
         public string Name { get; set; } = "";

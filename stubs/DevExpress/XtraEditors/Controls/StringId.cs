@@ -8,6 +8,7 @@ namespace DevExpress.XtraEditors.Controls
 {
     public enum StringId
     {
-        XtraMessageBoxOkButtonText, XtraMessageBoxCancelButtonText, XtraMessageBoxYesButtonText, XtraMessageBoxNoButtonText, LookUpColumnDefaultName
+        XtraMessageBoxOkButtonText, XtraMessageBoxCancelButtonText, XtraMessageBoxYesButtonText, XtraMessageBoxNoButtonText, LookUpColumnDefaultName,
+        CutMenuCaption, PasteMenuCaption, CopyMenuCaption, SetImageMenuCaption
     }
 }

@@ -3,8 +3,8 @@ namespace DevExpress.XtraEditors.Events
 {
     public class PopupMenuShowingEventArgs : System.ComponentModel.CancelEventArgs
     {
-        public PopupMenuShowingEventArgs(DevExpress.Utils.Menu.DXPopupMenu menu) { Menu = menu; }
-        public DevExpress.Utils.Menu.DXPopupMenu Menu { get; private set; }
+        public PopupMenuShowingEventArgs(DevExpress.Utils.Menu.DXPopupMenu menu) { PopupMenu = menu; }
+        public DevExpress.Utils.Menu.DXPopupMenu PopupMenu { get; private set; }
         public bool RestoreMenu { get; set; }
     }
 }

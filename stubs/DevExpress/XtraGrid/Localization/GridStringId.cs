@@ -9,6 +9,8 @@ namespace DevExpress.XtraGrid.Localization
         MenuColumnClearSorting = 32,
         MenuColumnGroup, MenuColumnUnGroup, MenuColumnColumnCustomization, MenuColumnBestFit, MenuColumnFilterEditor,
         MenuColumnFindFilterShow, MenuColumnFindFilterHide, MenuColumnAutoFilterRowShow, MenuColumnAutoFilterRowHide,
-        MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn
+        MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn,
+        MenuColumnBestFitAllColumns, MenuColumnClearFilter, MenuColumnSortGroup, PopupFilterClear, PopupFilterCustom, PopupFilterEmpty, PopupFilterNonEmpty,
+        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin
     }
 }
