@@ -8,6 +8,7 @@ Imports DevExpress.XtraBars
 Imports MidetorNGrep
 Imports DevExpress.XtraReports.UI
 Imports LanviVo.C_MssgBox
+Imports CylaRa
 
 Partial Public Class F_BRIRIVO_Annahmeschein
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -23,6 +23,7 @@ Imports SoltaRo
 Imports LanreTo
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_BRIRIVO_BM
     Inherits RibbonForm

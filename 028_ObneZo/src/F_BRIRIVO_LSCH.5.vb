@@ -9,6 +9,7 @@ Imports CalneRio
 Imports MidetorNGrep
 Imports DevExpress.XtraLayout
 Imports DevExpress.XtraEditors
+Imports CylaRa
 
 Partial Public Class F_BRIRIVO_LSCH
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -7,6 +7,7 @@ Imports DorlaVex
 Imports SoltaRo
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_BRIRIVO_TA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
