@@ -114,4 +114,15 @@ Public Enum ucMssgBoxTyp
     ucMssgBoxYesNo = Sicher
     WfpError = Fehler
     ScreenFehler = Fehler
+    ''' <summary>
+    ''' Names the import and forest-plan forms pass; the yes/no/cancel ones ask with three buttons.
+    ''' </summary>
+    ucError = Fehler
+    Severe = Fehler
+    msB_Fehler = Fehler
+    Excla = Fehler
+    MsgBoxInfo = Info
+    YesNoCancel = SicherAbrech
+    msB_YesNoCancel = SicherAbrech
+    Ja_Nein_Abbrechen = SicherAbrech
 End Enum

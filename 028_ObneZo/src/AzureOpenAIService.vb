@@ -344,7 +344,7 @@ Public Class AzureOpenAIService
     ''' This sends a real chat request, so it uses tokens. Any completed response counts as
     ''' success; the reply content is not checked.
     ''' </summary>
-    Public Async Function TestConnectionAsync() As Task(Of (success As Boolean, message As String)) _
+    Public Async Function TestConnectionAsync() As Task(Of (Success As Boolean, ErrorMessage As String)) _
         Implements WfpAI_Service.IAIService.TestConnectionAsync
         Try
             Dim chatClient = _client.GetChatClient(_deploymentName)

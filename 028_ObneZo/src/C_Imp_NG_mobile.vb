@@ -12,6 +12,8 @@ Imports Microsoft.Data.SqlClient
 
 Partial Public Class C_Imp_NG_mobile
     Inherits ImportType
+    ' Add-on key of this import (the series 100002..100006 leaves 100003 free for it).
+    Public Overrides ReadOnly Property AddOnId As Integer = 100003
 #Region "Functions Mobile Ng"
 
     ''' <summary>

@@ -343,6 +343,41 @@ Partial Public Class F_Imp_Zuord_WFP
     End Sub
 
 
+    ''' <summary>
+    ''' Takes the chosen profile (a direct call passes the link, a click passes the item) and reloads
+    ''' all eight mapping grids for it.
+    ''' </summary>
+    Private Sub Model_Changed(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+        Dim itm As Object = If(e Is Nothing, sender.Item, e.Item)
+        bsiModelle.Caption = itm.Caption
+        bsiModelle.Tag = itm.Tag
+        bsiModelle.Name = itm.Name
+        Dim id As Integer = IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0)
+        RefreshHabArt(id) : RefreshHS(id) : RefreshHA(id) : RefreshGKL(id)
+        RefreshSTKL(id) : RefreshNA(id) : RefreshKALAMITAET(id) : RefreshRINDE(id)
+    End Sub
+
+    ''' <summary>
+    ''' The profile as text: "KU_UID", a blank line, then per grid its table name followed by one
+    ''' line per row, imported code TAB internal id (the tables RefreshHabArt ... RefreshRINDE read).
+    ''' </summary>
+    Private Function Models() As String
+        Dim tables() As String = {"MODELS_IMP_T_HABART", "MODELS_IMP_T_HOZSORTE", "MODELS_IMP_T_HOZART", "MODELS_IMP_T_GKL",
+                                  "MODELS_IMP_T_STKL", "MODELS_IMP_T_NA", "MODELS_IMP_T_KALAMITAET", "MODELS_IMP_T_RINDENKENNZ"}
+        Dim Str As String = "KU_UID" & vbNewLine
+        Dim mvs = MappingViews()
+        For k = 0 To mvs.Length - 1
+            Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = mvs(k)(0)
+            gv.CloseEditor()
+            Str &= vbNewLine & tables(k)
+            For i = 0 To gv.RowCount - 1
+                Dim rowhandle As Integer = gv.GetRowHandle(i)
+                Str &= vbNewLine & gv.GetRowCellValue(rowhandle, CStr(mvs(k)(1))) & vbTab & gv.GetRowCellValue(rowhandle, CStr(mvs(k)(2)))
+            Next
+        Next
+        Return Str
+    End Function
+
 #End Region
 
 End Class

@@ -619,7 +619,7 @@ Public Class GallebexService
             ' Pruefen ob retry-faehig
             Dim responseContent As String = Await response.Content.ReadAsStringAsync()
             Dim isOverloaded As Boolean = responseContent.Contains("overloaded_error")
-            Dim isRetryableStatus As Boolean = response.StatusCode = Net.HttpStatusCode.ServiceUnavailable OrElse response.StatusCode = Net.HttpStatusCode.TooManyRequests
+            Dim isRetryableStatus As Boolean = response.StatusCode = Net.HttpStatusCode.ServiceUnavailable OrElse response.StatusCode = CType(429, Net.HttpStatusCode)
 
             ' Retries when the body names overloaded_error or the status is 503 or 429, at most 3
             ' attempts in all. The waits are 1000 ms and then 2000 ms; the third response is

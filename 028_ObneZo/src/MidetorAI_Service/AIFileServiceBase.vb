@@ -40,7 +40,7 @@ Namespace MidetorAI_Service
 
 
         ' === Public API ===
-        Public MustOverride Function TestConnectionAsync() As Task(Of (Ok As Boolean, Message As String)) _
+        Public MustOverride Function TestConnectionAsync() As Task(Of (Success As Boolean, ErrorMessage As String)) _
             Implements IAIService.TestConnectionAsync
 
         '''<inheritdoc/>
@@ -81,7 +81,7 @@ Namespace MidetorAI_Service
         Public Async Function UploadDataAsync(fileBytes() As Byte,
                                               fileName As String,
                                               mimeType As String) _
-            As Task(Of (Ok As Boolean, Message As String)) Implements IFileAIService.UploadDataAsync
+            As Task(Of (Success As Boolean, ErrorMessage As String)) Implements IFileAIService.UploadDataAsync
 
             Try
                 ' Altes File löschen falls vorhanden
@@ -271,7 +271,7 @@ Namespace MidetorAI_Service
                 Dim isRetriable As Boolean =
                     body.Contains("overloaded_error") OrElse
                     response.StatusCode = Net.HttpStatusCode.ServiceUnavailable OrElse
-                    response.StatusCode = Net.HttpStatusCode.TooManyRequests
+                    response.StatusCode = CType(429, Net.HttpStatusCode)
 
                 ' On the last attempt the failed response is returned as is, so the caller reports
                 ' it through ParseError.

@@ -1,6 +1,6 @@
 Imports ObneZo.WfpAI_Entity
 
-Namespace WfpAI_Service
+Namespace MidetorAI_Service
 
     ''' <summary>
     ''' Einheitliche Antwortstruktur aller KI-Provider.

@@ -83,6 +83,8 @@ namespace DevExpress.XtraGrid
 
         ColumnView View { get { return mainView as ColumnView; } }
         int RowHeight { get { return Font.Height + 6; } }
+        /// <summary>The data row under a client point, or InvalidRowHandle (header or empty space).</summary>
+        internal int RowAt(Point pt) { int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
         int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
 
         internal void RefreshView() { Invalidate(); }
@@ -146,6 +148,7 @@ namespace DevExpress.XtraGrid
             Focus();
             var view = View;
             if (view == null) return;
+            view.RaiseMouseDown(e);
             if (e.Y < RowHeight)
             {
                 var gridView = view as GridView;
@@ -171,6 +174,7 @@ namespace DevExpress.XtraGrid
         public event ViewFocusEventHandler FocusedViewChanged;
         /// <summary>Key presses in the cell editor.</summary>
         public event KeyEventHandler EditorKeyDown;
+        public event KeyPressEventHandler EditorKeyPress;
         public event EventHandler<ViewOperationEventArgs> ViewRegistered;
         protected override void OnKeyDown(KeyEventArgs e)
         {
@@ -200,6 +204,7 @@ namespace DevExpress.XtraGrid
             base.OnMouseUp(e);
             if (mainView != null) mainView.RaiseMouseUp(e);
         }
+        protected override void OnMouseMove(MouseEventArgs e) { base.OnMouseMove(e); if (mainView != null) mainView.RaiseMouseMove(e); }
 
         // Editing: a text box over the cell; its text is written back when the editor closes.
         internal bool IsEditing { get { return editor != null; } }
@@ -212,6 +217,7 @@ namespace DevExpress.XtraGrid
             editColumn = column; editRow = rowHandle;
             editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
             editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
+            editor.KeyPress += (s, e) => EditorKeyPress?.Invoke(this, e);
             editor.Leave += (s, e) => CloseEditor();
             Controls.Add(editor);
         }

@@ -22,6 +22,9 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseDoubleClick(EventArgs e) { DoubleClick?.Invoke(this, e); }
         public event System.Windows.Forms.MouseEventHandler MouseUp;
         protected internal void RaiseMouseUp(System.Windows.Forms.MouseEventArgs e) { MouseUp?.Invoke(this, e); }
+        public event System.Windows.Forms.MouseEventHandler MouseDown, MouseMove;
+        protected internal void RaiseMouseDown(System.Windows.Forms.MouseEventArgs e) { MouseDown?.Invoke(this, e); }
+        protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
         protected internal void RaiseKeyPress(System.Windows.Forms.KeyPressEventArgs e) { KeyPress?.Invoke(this, e); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;
@@ -32,6 +35,12 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler DataSourceChanged;
         /// <summary>Called by the grid when its data source or view changes.</summary>
         protected internal virtual void OnDataSourceChanged() { DataSourceChanged?.Invoke(this, EventArgs.Empty); }
+        /// <summary>What lies at a client point of the grid: a data row (RowHandle) or none; columns are not hit-tested.</summary>
+        public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(System.Drawing.Point pt)
+        {
+            int row = GridControl == null ? GridControl.InvalidRowHandle : GridControl.RowAt(pt);
+            return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo { HitPoint = pt, RowHandle = row, HitTest = row >= 0 ? DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.Row : DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.None };
+        }
         public bool Focus() { return GridControl != null && GridControl.Focus(); }
 
         public void BeginInit() { BeginUpdate(); }

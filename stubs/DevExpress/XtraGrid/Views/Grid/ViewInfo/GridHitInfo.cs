@@ -11,5 +11,7 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public bool InRow { get { return RowHandle >= 0; } }
         public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         public DevExpress.XtraGrid.Columns.GridColumn Column { get; set; }
+        public Point HitPoint { get; set; }
+        public GridHitTest HitTest { get; set; }
     }
 }
