@@ -14,7 +14,7 @@ Public Class GallebexService
 
 #Region "Konstanten und Konfiguration"
 
-    Private Const GALLEBEX_API_URL As String = "https://api.anthropic.com/v1/messages"
+    Private ReadOnly GALLEBEX_API_URL As String = AIConfig.Instance.ServiceUrl("v1/messages")
     Private Const GALLEBEX_API_VERSION As String = "2023-06-01"
 
     ''' <summary>

@@ -11,8 +11,8 @@ Public Class GallebexServiceFile
     Inherits MidetorAI_Service.AIFileServiceBase
 
     Private ReadOnly _apiKey As String
-    Private Const GALLEBEX_API_URL As String = "https://api.anthropic.com/v1/messages"
-    Private Const GALLEBEX_FILES_URL As String = "https://api.anthropic.com/v1/files"
+    Private ReadOnly GALLEBEX_API_URL As String = AIConfig.Instance.ServiceUrl("v1/messages")
+    Private ReadOnly GALLEBEX_FILES_URL As String = AIConfig.Instance.ServiceUrl("v1/files")
     Private Const GALLEBEX_API_VERSION As String = "2023-06-01"
     Private Const GALLEBEX_BETA_FILES As String = "files-api-2025-04-14"
 

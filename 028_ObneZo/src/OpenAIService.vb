@@ -17,7 +17,7 @@ Public Class OpenAIService
     Implements IAIToolService
 
     ' API Configuration
-    Private Const OPENAI_API_URL As String = "https://api.openai.com/v1/chat/completions"
+    Private ReadOnly OPENAI_API_URL As String = AIConfig.Instance.ServiceUrl("v1/chat/completions")
 
     ' HttpClient ist thread-safe und sollte als Singleton wiederverwendet werden
     Private Shared ReadOnly _httpClient As New HttpClient() With {

@@ -15,8 +15,8 @@ Public Class OpenAIServiceFile
 
     Private ReadOnly _apiKey As String
 
-    Private Const OPENAI_API_URL As String = "https://api.openai.com/v1/chat/completions"
-    Private Const OPENAI_FILES_URL As String = "https://api.openai.com/v1/files"
+    Private ReadOnly OPENAI_API_URL As String = AIConfig.Instance.ServiceUrl("v1/chat/completions")
+    Private ReadOnly OPENAI_FILES_URL As String = AIConfig.Instance.ServiceUrl("v1/files")
 
     Public Sub New()
         ' The key is read once per instance, so a key changed later in AIConfig only applies

@@ -6,7 +6,7 @@ Namespace MidetorAI_Service
     ''' <summary>
     ''' Written from its callers (C_AI, the AI services and forms; no part holds it): the AI
     ''' settings, read from the OPTIONEN table. No service address is built in: the Azure endpoint
-    ''' is the setting AI_AZURE_ENDPOINT, and with no key set the provider is not usable.
+    ''' is the setting AI_AZURE_ENDPOINT, the OpenAI and Gallebex address AI_ENDPOINT, and with no key set the provider is not usable.
     ''' </summary>
     Public Class AIConfig
 
@@ -30,6 +30,10 @@ Namespace MidetorAI_Service
         Public Property AzureOpenAIEndpoint As String = ""
         Public Property AzureOpenAIKey As String = ""
         Public Property AzureDeploymentName As String = ""
+        ''' <summary>The Azure API version (e.g. "2024-10-21"); empty: the client library's own.</summary>
+        Public Property AzureApiVersion As String = ""
+        ''' <summary>The context size the Azure deployment reports (setting AI_MAX_CONTEXT_TOKENS).</summary>
+        Public Property MaxContextTokens As Integer = 128000
         Public Property OpenAIApiKey As String = ""
         Public Property OpenAIModel As String = ""
         Public Property GallebexApiKey As String = ""
@@ -37,13 +41,25 @@ Namespace MidetorAI_Service
         Public Property MaxTokensPerRequest As Integer = 4096
         Public Property Temperature As Double = 0.7
         Public Property AllowDataTransfer As Boolean = False
+        ''' <summary>The address of the OpenAI and Gallebex services (setting AI_ENDPOINT, e.g. a server on
+        ''' this machine); none is built in, so without it those providers are not usable.</summary>
+        Public Property ServiceEndpoint As String = ""
+
+        ''' <summary>The service address of a path under AI_ENDPOINT, or "" while the setting is empty.</summary>
+        Public Function ServiceUrl(pPath As String) As String
+            If ServiceEndpoint = "" Then Return ""
+            Return ServiceEndpoint.TrimEnd("/"c) & "/" & pPath
+        End Function
 
         Public Sub LoadFromDatabase()
             Dim lProvider As String = C_Optionen.GetText("AI_PROVIDER")
             If IsNumeric(lProvider) AndAlso [Enum].IsDefined(GetType(AIProviderType), CInt(lProvider)) Then SelectedProvider = CType(CInt(lProvider), AIProviderType)
             AzureOpenAIEndpoint = C_Optionen.GetText("AI_AZURE_ENDPOINT")
+            ServiceEndpoint = C_Optionen.GetText("AI_ENDPOINT")
             AzureOpenAIKey = Decrypt(C_Optionen.GetText("AI_AZURE_KEY"))
             AzureDeploymentName = C_Optionen.GetText("AI_AZURE_DEPLOYMENT")
+            AzureApiVersion = C_Optionen.GetText("AI_AZURE_API_VERSION")
+            If C_Optionen.GetNumber("AI_MAX_CONTEXT_TOKENS") > 0 Then MaxContextTokens = C_Optionen.GetNumber("AI_MAX_CONTEXT_TOKENS")
             OpenAIApiKey = Decrypt(C_Optionen.GetText("AI_OPENAI_KEY"))
             OpenAIModel = C_Optionen.GetText("AI_OPENAI_MODEL")
             GallebexApiKey = Decrypt(C_Optionen.GetText("AI_CHAT_GALLEBEX_KEY"))
@@ -82,9 +98,11 @@ Namespace MidetorAI_Service
                     If AzureOpenAIKey = "" Then Return (False, "AI_AZURE_KEY fehlt")
                     If AzureDeploymentName = "" Then Return (False, "AI_AZURE_DEPLOYMENT fehlt")
                 Case AIProviderType.OpenAI
+                    If ServiceEndpoint = "" Then Return (False, "AI_ENDPOINT fehlt")
                     If OpenAIApiKey = "" Then Return (False, "AI_OPENAI_KEY fehlt")
                     If OpenAIModel = "" Then Return (False, "AI_OPENAI_MODEL fehlt")
                 Case AIProviderType.Gallebex
+                    If ServiceEndpoint = "" Then Return (False, "AI_ENDPOINT fehlt")
                     If GallebexApiKey = "" Then Return (False, "AI_CHAT_GALLEBEX_KEY fehlt")
                     If GallebexModel = "" Then Return (False, "AI_CHAT_GALLEBEX_MODEL fehlt")
                 Case Else
