@@ -163,6 +163,12 @@ namespace DevExpress.XtraGrid
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
+            if (row < view.RowCount && view is GridView gv)
+            {
+                int cx = 0; GridColumn cell = null;
+                foreach (var c in view.VisibleColumns) { if (e.X < cx + c.Width) { cell = c; break; } cx += c.Width; }
+                gv.RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell));
+            }
         }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
@@ -199,12 +205,13 @@ namespace DevExpress.XtraGrid
             if (mainView != null) mainView.RaiseDoubleClick(e);
         }
 
+        protected override void OnMouseMove(MouseEventArgs e) { base.OnMouseMove(e); mainView?.RaiseMouseMove(e); }
+        protected override void OnKeyUp(KeyEventArgs e) { base.OnKeyUp(e); mainView?.RaiseKeyUp(e); }
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
             if (mainView != null) mainView.RaiseMouseUp(e);
         }
-        protected override void OnMouseMove(MouseEventArgs e) { base.OnMouseMove(e); if (mainView != null) mainView.RaiseMouseMove(e); }
 
         // Editing: a text box over the cell; its text is written back when the editor closes.
         internal bool IsEditing { get { return editor != null; } }
@@ -218,6 +225,7 @@ namespace DevExpress.XtraGrid
             editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
             editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
             editor.KeyPress += (s, e) => EditorKeyPress?.Invoke(this, e);
+            column.ColumnEdit?.Attach(editor);
             editor.Leave += (s, e) => CloseEditor();
             Controls.Add(editor);
         }
@@ -230,7 +238,8 @@ namespace DevExpress.XtraGrid
             {
                 var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(View.GetRowCellValue(editRow, editColumn), box.Text);
                 if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(box, changing);
-                if (!changing.Cancel) View.SetRowCellValue(editRow, editColumn, changing.NewValue);
+                var valid = changing.Cancel ? null : View.RaiseValidatingEditor(changing.NewValue);
+                if (valid != null && valid.Valid) View.SetRowCellValue(editRow, editColumn, valid.Value);
             }
             Controls.Remove(box);
             box.Dispose();
