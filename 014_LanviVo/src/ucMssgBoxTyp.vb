@@ -190,4 +190,14 @@ Public Enum ucMssgBoxTyp
     mbYesNo = Sicher
     JaNeinAbbrechen = SicherAbrech
     JaNeinAbbruch = SicherAbrech
+    ''' <summary>
+    ''' Names the import and forest-plan forms pass; the yes/no/cancel ones ask with three buttons.
+    ''' </summary>
+    Severe = Fehler
+    msB_Fehler = Fehler
+    Excla = Fehler
+    MsgBoxInfo = Info
+    YesNoCancel = SicherAbrech
+    msB_YesNoCancel = SicherAbrech
+    Ja_Nein_Abbrechen = SicherAbrech
 End Enum

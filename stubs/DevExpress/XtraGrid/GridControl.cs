@@ -83,6 +83,8 @@ namespace DevExpress.XtraGrid
 
         ColumnView View { get { return mainView as ColumnView; } }
         int RowHeight { get { return Font.Height + 6; } }
+        /// <summary>The data row under a client point, or InvalidRowHandle (header or empty space).</summary>
+        internal int RowAt(Point pt) { int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
         int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
 
         internal void RefreshView() { Invalidate(); }

@@ -12,5 +12,7 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public bool InRowCell { get { return InRow && Column != null; } }
         public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         public DevExpress.XtraGrid.Columns.GridColumn Column { get; set; }
+        public Point HitPoint { get; set; }
+        public GridHitTest HitTest { get; set; }
     }
 }
