@@ -35,17 +35,10 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         public event EventHandler EditValueChanged;
-        /// <summary>Declared for handlers of in-place editors; the stand-in grid edits no cells in place and raises none of these.</summary>
-        public event EventHandler DoubleClick;
-        public event KeyEventHandler KeyUp;
-        public event CancelEventHandler Validating;
         internal void RaiseEditValueChanging(object editor, DevExpress.XtraEditors.Controls.ChangingEventArgs e) { EditValueChanging?.Invoke(editor, e); }
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;
-        public event System.Windows.Forms.KeyEventHandler KeyUp;
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
-        public event EventHandler DoubleClick;
-        public event CancelEventHandler Validating;
         public event EventHandler<DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs> QueryProcessKey;
         /// <summary>Hands an in-place editor's key, double-click and validating events on to these settings' events.</summary>
         internal void Attach(System.Windows.Forms.Control editor)

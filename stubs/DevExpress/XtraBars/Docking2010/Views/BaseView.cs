@@ -11,12 +11,10 @@ namespace DevExpress.XtraBars.Docking2010.Views
             container.MouseUp += (s, e) =>
             {
                 if (e.Button != System.Windows.Forms.MouseButtons.Right || PopupMenuShowing == null) return;
-                var a = new PopupMenuShowingEventArgs(new DevExpress.Utils.Menu.DXPopupMenu(), e.Location);
-                PopupMenuShowing(this, a);
-                if (!a.Cancel) a.Menu.ShowPopup(container, e.Location);
+                PopupMenuShowing(this, new PopupMenuShowingEventArgs(null, e.Location));
             };
         }
-        /// <summary>Raised before the view's context menu opens (from a right click in the manager's container).</summary>
+        /// <summary>Raised before the view's context menu opens (from a right click in the manager's container; the stand-in's view has no menu items of its own).</summary>
         public event PopupMenuShowingEventHandler PopupMenuShowing;
     }
 }

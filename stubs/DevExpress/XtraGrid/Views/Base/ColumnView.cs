@@ -196,11 +196,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public event CellValueChangedEventHandler CellValueChanged;
         public event CellValueChangedEventHandler CellValueChanging;
         public event EventHandler ColumnFilterChanged;
-        /// <summary>Declared for handlers; the stand-in has no unbound columns, custom display texts, custom sorting or in-place validation to raise them for.</summary>
-        public event CustomColumnDataEventHandler CustomUnboundColumnData;
-        public event CustomColumnDisplayTextEventHandler CustomColumnDisplayText;
-        public event CustomColumnSortEventHandler CustomColumnSort;
-        public event DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventHandler ValidatingEditor;
         /// <summary>The focused row, as the grid reports it.</summary>
         public int FocusedRowHandle
         {

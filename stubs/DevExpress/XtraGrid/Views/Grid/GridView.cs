@@ -104,10 +104,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<CustomDrawObjectEventArgs> CustomDrawFilterPanel;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         public event CalcPreviewTextEventHandler CalcPreviewText;
-        /// <summary>Declared for handlers; the stand-in grid shows no detail views, merges no cells and has no customization form, so it raises none of these.</summary>
-        public event MasterRowCanExpandEventHandler MasterRowExpanding;
-        public event EventHandler HideCustomizationForm;
-        public event CellMergeEventHandler CellMerge;
         public event DevExpress.XtraGrid.Views.Base.ColumnEventHandler ColumnWidthChanged;
         /// <summary>The preview text of a row: the PreviewFieldName value, as CalcPreviewText changes it.</summary>
         public string GetRowPreviewDisplayText(int rowHandle)
