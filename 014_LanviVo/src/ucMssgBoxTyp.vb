@@ -197,7 +197,6 @@ Public Enum ucMssgBoxTyp
     msB_Fehler = Fehler
     Excla = Fehler
     MsgBoxInfo = Info
-    YesNoCancel = SicherAbrech
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
 End Enum

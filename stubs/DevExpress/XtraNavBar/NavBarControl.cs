@@ -11,10 +11,21 @@ namespace DevExpress.XtraNavBar
     public class NavBarControl : Panel, ISupportInitialize
     {
         private NavBarGroup activeGroup;
-        public List<NavBarGroup> Groups { get; } = new List<NavBarGroup>();
+        public NavBarGroupCollection Groups { get; } = new NavBarGroupCollection();
+        public NavBarDragDrop DragDropFlags { get; set; }
+        public bool HideGroupCaptions { get; set; }
+        public int NavigationPaneGroupClientHeight { get; set; }
+        public bool StoreDefaultPaintStyleName { get; set; }
+        /// <summary>Layout information; the stand-in draws no links, so there is nothing to scroll.</summary>
+        public DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo GetViewInfo() { return new DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo(); }
         public NavBarItemCollection Items { get; } = new NavBarItemCollection();
         public LinkSelectionModeType LinkSelectionMode { get; set; }
-        public NavBarItemLink SelectedLink { get { return activeGroup?.SelectedLink; } }
+        /// <summary>The selected link of the active group; setting it makes the link's group active and selects it there.</summary>
+        public NavBarItemLink SelectedLink
+        {
+            get { return activeGroup?.SelectedLink; }
+            set { if (value?.Group == null) { if (activeGroup != null) activeGroup.SelectedLinkIndex = -1; return; } ActiveGroup = value.Group; value.Group.SelectedLinkIndex = value.Group.ItemLinks.IndexOf(value); }
+        }
         public NavPaneOptions OptionsNavPane { get; } = new NavPaneOptions();
         public NavBarViewKind PaintStyleKind { get; set; }
         public NavBarGroup ActiveGroup

@@ -9,6 +9,10 @@ namespace DevExpress.Utils.Menu
         public DXMenuItem(string caption) { Caption = caption; }
         public DXMenuItem(string caption, EventHandler click) : this(caption) { if (click != null) Click += click; }
         public DXMenuItem(string caption, EventHandler click, System.Drawing.Image image) : this(caption, click) { Image = image; }
+        public DXMenuItem(string caption, EventHandler click, DevExpress.Utils.Svg.SvgImage svgImage) : this(caption, click) { SvgImage = svgImage; }
+        public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
+        public DXMenuItem(string caption, EventHandler click, int imageIndex) : this(caption, click) { ImageIndex = imageIndex; }
+        public int ImageIndex { get; set; } = -1;
         public System.Drawing.Image Image { get; set; }
 
         public string Caption { get; set; } = "";

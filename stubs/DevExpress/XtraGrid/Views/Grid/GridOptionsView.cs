@@ -6,6 +6,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowGroupExpandCollapseButtons { get; set; } = true;
         public bool ShowGroupPanel { get; set; } = true;
         public bool RowAutoHeight { get; set; }
+        public DevExpress.Utils.DefaultBoolean ColumnHeaderAutoHeight { get; set; }
         public bool ShowAutoFilterRow { get; set; }
         public bool ShowFooter { get; set; }
         public bool ShowPreview { get; set; }

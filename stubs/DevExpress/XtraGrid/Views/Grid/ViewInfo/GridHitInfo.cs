@@ -9,6 +9,7 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
     public class GridHitInfo
     {
         public bool InRow { get { return RowHandle >= 0; } }
+        public bool InDataRow { get { return RowHandle >= 0; } }
         public bool InRowCell { get { return InRow && Column != null; } }
         public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         public DevExpress.XtraGrid.Columns.GridColumn Column { get; set; }
