@@ -1,11 +1,14 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs.
+using System;
+
 namespace DevExpress.XtraEditors.Controls
 {
-    public class BaseContainerValidateEditorEventArgs : System.EventArgs
+    /// <summary>The value an in-place editor is about to write; Valid = False keeps the editor open with ErrorText.</summary>
+    public class BaseContainerValidateEditorEventArgs : EventArgs
     {
-        public BaseContainerValidateEditorEventArgs(object value) { Value = value; Valid = true; ErrorText = ""; }
+        public BaseContainerValidateEditorEventArgs(object value) { Value = value; }
         public object Value { get; set; }
-        public bool Valid { get; set; }
-        public string ErrorText { get; set; }
+        public bool Valid { get; set; } = true;
+        public string ErrorText { get; set; } = "";
     }
 }

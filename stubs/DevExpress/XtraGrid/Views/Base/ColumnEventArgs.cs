@@ -1,11 +1,11 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.ColumnEventArgs.
-using DevExpress.XtraGrid.Columns;
+using System;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    public class ColumnEventArgs : System.EventArgs
+    public class ColumnEventArgs : EventArgs
     {
-        public ColumnEventArgs(GridColumn column) { Column = column; }
-        public GridColumn Column { get; private set; }
+        public ColumnEventArgs(DevExpress.XtraGrid.Columns.GridColumn column) { Column = column; }
+        public DevExpress.XtraGrid.Columns.GridColumn Column { get; }
     }
 }

@@ -1,17 +1,17 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs.
-using DevExpress.XtraGrid.Columns;
+using System;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    public class CustomColumnDataEventArgs : System.EventArgs
+    public class CustomColumnDataEventArgs : EventArgs
     {
-        public CustomColumnDataEventArgs(GridColumn column, int listSourceRowIndex, object row, object value, bool isGetData)
+        public CustomColumnDataEventArgs(DevExpress.XtraGrid.Columns.GridColumn column, int listSourceRowIndex, object row, object value, bool isGetData)
         { Column = column; ListSourceRowIndex = listSourceRowIndex; Row = row; Value = value; IsGetData = isGetData; }
-        public GridColumn Column { get; private set; }
-        public int ListSourceRowIndex { get; private set; }
-        public object Row { get; private set; }
+        public DevExpress.XtraGrid.Columns.GridColumn Column { get; }
+        public int ListSourceRowIndex { get; }
+        public object Row { get; }
         public object Value { get; set; }
-        public bool IsGetData { get; private set; }
-        public bool IsSetData { get { return !IsGetData; } }
+        public bool IsGetData { get; }
+        public bool IsSetData => !IsGetData;
     }
 }

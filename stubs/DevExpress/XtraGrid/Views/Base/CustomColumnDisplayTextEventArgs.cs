@@ -1,16 +1,17 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs.
-using DevExpress.XtraGrid.Columns;
+using System;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    public class CustomColumnDisplayTextEventArgs : System.EventArgs
+    /// <summary>The text a cell shows for its value; a handler may change DisplayText.</summary>
+    public class CustomColumnDisplayTextEventArgs : EventArgs
     {
-        public CustomColumnDisplayTextEventArgs(GridColumn column, int listSourceRowIndex, object value, string displayText)
-        { Column = column; ListSourceRowIndex = listSourceRowIndex; Value = value; DisplayText = displayText; }
-        public GridColumn Column { get; private set; }
-        public int ListSourceRowIndex { get; private set; }
-        public object Value { get; private set; }
+        public CustomColumnDisplayTextEventArgs(DevExpress.XtraGrid.Columns.GridColumn column, object value, string displayText, int listSourceRowIndex)
+        { Column = column; Value = value; DisplayText = displayText; ListSourceRowIndex = listSourceRowIndex; }
+        public DevExpress.XtraGrid.Columns.GridColumn Column { get; }
+        public object Value { get; }
         public string DisplayText { get; set; }
-        public bool IsForGroupRow { get; set; }
+        public int ListSourceRowIndex { get; }
+        public bool IsForGroupRow => false;
     }
 }

@@ -71,6 +71,15 @@ namespace DevExpress.XtraGrid.Views.Grid
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
+        public event EventHandler<RowCellClickEventArgs> RowCellClick;
+        internal void RaiseRowCellClick(RowCellClickEventArgs e) { RowCellClick?.Invoke(this, e); }
+        /// <summary>Merging, previews, detail rows and the customization form are not rebuilt; handlers are kept.</summary>
+        public event EventHandler<CellMergeEventArgs> CellMerge;
+        public event EventHandler<RowObjectCustomDrawEventArgs> CustomDrawRowPreview;
+        public event EventHandler<RowHeightEventArgs> MeasurePreviewHeight;
+        public event EventHandler<CustomMasterRowEventArgs> MasterRowExpanded;
+        public event EventHandler<MasterRowCanExpandEventArgs> MasterRowExpanding;
+        public event EventHandler HideCustomizationForm;
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
@@ -93,11 +102,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<CustomDrawObjectEventArgs> CustomDrawFilterPanel;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         public event CalcPreviewTextEventHandler CalcPreviewText;
-        /// <summary>Declared for handlers; the stand-in grid shows no detail views, merges no cells and has no customization form, so it raises none of these.</summary>
-        public event MasterRowCanExpandEventHandler MasterRowExpanding;
-        public event EventHandler HideCustomizationForm;
-        public event CellMergeEventHandler CellMerge;
-        public event DevExpress.XtraGrid.Views.Base.ColumnEventHandler ColumnWidthChanged;
         /// <summary>The preview text of a row: the PreviewFieldName value, as CalcPreviewText changes it.</summary>
         public string GetRowPreviewDisplayText(int rowHandle)
         {
