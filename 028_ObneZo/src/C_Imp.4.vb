@@ -1,4 +1,4 @@
-Imports ObneZo.WfpNGgen
+Imports WfpNGgen
 Imports System
 Imports System.Collections
 Imports System.Data

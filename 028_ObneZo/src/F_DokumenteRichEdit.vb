@@ -82,7 +82,7 @@ Partial Public Class F_DokumenteRichEdit
             End If
             dt = Nothing
         Else
-            recData.Document.LoadDocument(dokument, DocumentFormat.OpenXml)
+            recData.Document.LoadDocument(dokument, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
         End If
         Text = DocumentCaption
     End Sub
@@ -148,19 +148,19 @@ Partial Public Class F_DokumenteRichEdit
     Private Sub bbiClose_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiClose.ItemClick
         Close()
     End Sub
-    Private Function GetRichEditDocumentFormatByExtension(ByVal pFileName As String) As DocumentFormat
+    Private Function GetRichEditDocumentFormatByExtension(ByVal pFileName As String) As DevExpress.XtraRichEdit.DocumentFormat
         Select Case IO.Path.GetExtension(pFileName).ToLower
             Case ".rtf"
-                Return DocumentFormat.Rtf
+                Return DevExpress.XtraRichEdit.DocumentFormat.Rtf
             Case ".doc"
-                Return DocumentFormat.Doc
+                Return DevExpress.XtraRichEdit.DocumentFormat.Doc
             Case ".docx"
-                Return DocumentFormat.OpenXml
+                Return DevExpress.XtraRichEdit.DocumentFormat.OpenXml
             Case ".txt"
-                Return DocumentFormat.PlainText
+                Return DevExpress.XtraRichEdit.DocumentFormat.PlainText
 
             Case Else
-                Return DocumentFormat.Undefined
+                Return DevExpress.XtraRichEdit.DocumentFormat.Undefined
         End Select
     End Function
 

@@ -4,8 +4,21 @@ using System.Windows.Forms;
 namespace DevExpress.XtraRichEdit
 {
     /// <summary>A rich text editor control; its text is that of its Document.</summary>
-    public class RichEditControl : Control
+    public class RichEditControl : Control, IRichEditControl, DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService
     {
+        readonly System.Collections.Generic.Dictionary<Type, object> services = new System.Collections.Generic.Dictionary<Type, object>();
+        /// <summary>The control's services; the command factory is the control itself until replaced.</summary>
+        public new object GetService(Type serviceType)
+        {
+            if (services.TryGetValue(serviceType, out object s)) return s;
+            return serviceType == typeof(DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService) ? this : base.GetService(serviceType);
+        }
+        public void ReplaceService<T>(T service) { services[typeof(T)] = service; }
+        public void SaveDocument(System.IO.Stream stream, DocumentFormat format) { Document.SaveDocument(stream, format); }
+        DevExpress.XtraRichEdit.Commands.RichEditCommand DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService.CreateCommand(DevExpress.XtraRichEdit.Commands.RichEditCommandId id)
+        {
+            return id == DevExpress.XtraRichEdit.Commands.RichEditCommandId.FileSave ? new DevExpress.XtraRichEdit.Commands.SaveDocumentCommand(this) : new DevExpress.XtraRichEdit.Commands.RichEditCommand(this);
+        }
         public DevExpress.XtraRichEdit.API.Native.Document Document { get; } = new DevExpress.XtraRichEdit.API.Native.Document();
         /// <summary>The document's text box fills the control; an HTML export raises BeforeExport.</summary>
         public RichEditControl()

@@ -17,6 +17,13 @@ namespace DevExpress.XtraRichEdit.API.Native
             else if (format == DevExpress.XtraRichEdit.DocumentFormat.Html) Box.Text = HtmlToText(text);
             else Box.Text = text;
         }
+        public void LoadDocument(byte[] bytes, DevExpress.XtraRichEdit.DocumentFormat format) { LoadDocument(new System.IO.MemoryStream(bytes ?? new byte[0]), format); }
+        /// <summary>Writes the document: RTF as RTF, any other format as its plain text (the stand-in keeps no Word layout).</summary>
+        public void SaveDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
+        {
+            var bytes = System.Text.Encoding.Default.GetBytes(format == DevExpress.XtraRichEdit.DocumentFormat.Rtf ? Box.Rtf : Box.Text);
+            stream.Write(bytes, 0, bytes.Length);
+        }
         /// <summary>The text of an HTML document: line breaks and paragraph ends become new lines, tags go, entities are decoded.</summary>
         static string HtmlToText(string html)
         {

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.IRichEditControl.
+namespace DevExpress.XtraRichEdit
+{
+    public interface IRichEditControl
+    {
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.NotesRibbonPageGroup.
+namespace DevExpress.XtraRichEdit.UI
+{
+    public class NotesRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.TableOfContentsRibbonPageGroup.
+namespace DevExpress.XtraRichEdit.UI
+{
+    public class TableOfContentsRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}
