@@ -133,6 +133,10 @@ Public Class JaldeRioListTests
         Exec("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
+        ' C_Gen reads the option once per process; another test may have made it read first: the field takes this database's value.
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        useNew.SetValue(Nothing, LanviVo.C_Optionen.GetNumber("DEMO_GENERATOR_USE") = 1)
         Try
             Dim names = Function(sel As String)
                             Dim from As String = "", where As String = ""
@@ -144,6 +148,7 @@ Public Class JaldeRioListTests
             Assert.Equal({"Müller"}, names("12|1|Bonn"))
             Assert.Empty(names("12|9"))
         Finally
+            useNew.SetValue(Nothing, before)
             DorlaVex.C_Data.CloseConnection()
         End Try
     End Sub

@@ -104,7 +104,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<CustomDrawObjectEventArgs> CustomDrawFilterPanel;
         public event CustomRowCellEditEventHandler CustomRowCellEdit;
         public event CalcPreviewTextEventHandler CalcPreviewText;
-        public event DevExpress.XtraGrid.Views.Base.ColumnEventHandler ColumnWidthChanged;
+        public event EventHandler<DevExpress.XtraGrid.Views.Base.ColumnEventArgs> ColumnWidthChanged;
         /// <summary>The preview text of a row: the PreviewFieldName value, as CalcPreviewText changes it.</summary>
         public string GetRowPreviewDisplayText(int rowHandle)
         {
