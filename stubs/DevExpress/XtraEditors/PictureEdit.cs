@@ -12,15 +12,14 @@ namespace DevExpress.XtraEditors
     {
         /// <summary>Raised when the image changes.</summary>
         public event EventHandler EditValueChanged;
-        /// <summary>Raised before the context menu opens (the stand-in's menu starts empty; the handler may fill it).</summary>
-        public event DevExpress.XtraEditors.Events.PopupMenuShowingEventHandler PopupMenuShowing;
+        /// <summary>Raised before the context menu opens on a right click; Cancel keeps it closed.</summary>
+        public event EventHandler<DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs> PopupMenuShowing;
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
-            if (e.Button != MouseButtons.Right || PopupMenuShowing == null) return;
-            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(new DevExpress.Utils.Menu.DXPopupMenu(), e.Location);
-            PopupMenuShowing(this, a);
-            if (!a.Cancel) a.PopupMenu.ShowPopup(this, e.Location);
+            if (e.Button != MouseButtons.Right) return;
+            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(ContextMenuStrip, e.Location);
+            PopupMenuShowing?.Invoke(this, a);
         }
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();

@@ -1,14 +1,13 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs.
-using System.ComponentModel;
-using System.Drawing;
-using DevExpress.Utils.Menu;
 
 namespace DevExpress.XtraEditors.Events
 {
-    public class PopupMenuShowingEventArgs : CancelEventArgs
+    /// <summary>An editor's context menu about to open; Cancel keeps it closed.</summary>
+    public class PopupMenuShowingEventArgs : System.ComponentModel.CancelEventArgs
     {
-        public PopupMenuShowingEventArgs(DXPopupMenu popupMenu, Point point) { PopupMenu = popupMenu; Point = point; }
-        public DXPopupMenu PopupMenu { get; }
-        public Point Point { get; }
+        public PopupMenuShowingEventArgs(object menu, System.Drawing.Point point) { PopupMenu = menu; Point = point; }
+        public object PopupMenu { get; }
+        public System.Drawing.Point Point { get; }
+        public bool RestoreMenu { get; set; }
     }
 }

@@ -1,14 +1,12 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Docking2010.Views.PopupMenuShowingEventArgs.
-using System.ComponentModel;
-using System.Drawing;
-using DevExpress.Utils.Menu;
 
 namespace DevExpress.XtraBars.Docking2010.Views
 {
-    public class PopupMenuShowingEventArgs : CancelEventArgs
+    /// <summary>A view's context menu about to open; Cancel keeps it closed.</summary>
+    public class PopupMenuShowingEventArgs : System.ComponentModel.CancelEventArgs
     {
-        public PopupMenuShowingEventArgs(DXPopupMenu menu, Point point) { Menu = menu; Point = point; }
-        public DXPopupMenu Menu { get; }
-        public Point Point { get; }
+        public PopupMenuShowingEventArgs(BaseDocument document, System.Drawing.Point point) { Document = document; Point = point; }
+        public BaseDocument Document { get; }
+        public System.Drawing.Point Point { get; }
     }
 }

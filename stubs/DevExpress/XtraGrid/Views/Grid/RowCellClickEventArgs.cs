@@ -1,16 +1,12 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs.
-using System.Windows.Forms;
-using DevExpress.XtraGrid.Columns;
 
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class RowCellClickEventArgs : MouseEventArgs
+    public class RowCellClickEventArgs : System.Windows.Forms.MouseEventArgs
     {
-        public RowCellClickEventArgs(MouseEventArgs e, int rowHandle, GridColumn column, object cellValue) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta)
-        { RowHandle = rowHandle; Column = column; CellValue = cellValue; }
+        public RowCellClickEventArgs(System.Windows.Forms.MouseEventArgs e, int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = rowHandle; Column = column; }
         public int RowHandle { get; }
-        public GridColumn Column { get; }
-        public object CellValue { get; }
+        public DevExpress.XtraGrid.Columns.GridColumn Column { get; }
         public bool Handled { get; set; }
     }
 }
