@@ -373,7 +373,7 @@ Public Class TimberCalculator
     ''' Returns the conversion factor as text and sets pTypByRef to MWH or TRANSP, or leaves it
     ''' empty for the table lookup. An empty or "0" unit returns "".
     ''' </summary>
-    Public Function GetUfakt(ByVal pIdT_ME As String, ByVal pIdT_HOLZART As String, ByVal pIdT_HOLZSORTE As String, ByVal pIdT_GKL As String, ByVal pIdT_RINDENKENNZ As String, ByVal pLaenge As String, ByVal pTrocken As String, ByVal pMenge_Atto As String, ByVal pKubatur As String, ByVal pMenge As String, ByRef pTypByRef As String) As String
+    Public Function GetUfakt(ByVal pIdT_ME As String, ByVal pIdT_HOLZART As String, ByVal pIdT_HOLZSORTE As String, ByVal pIdT_GKL As String, ByVal pIdT_RINDENKENNZ As String, ByVal pLaenge As String, ByVal pTrocken As String, ByVal pMenge_Atto As String, ByVal pKubatur As String, ByVal pMenge As String, Optional ByRef pTypByRef As String = "") As String
         pTypByRef = ""
         Dim ufaktRet As String = ""
         If Not (pIdT_ME = "" Or pIdT_ME = "0") Then

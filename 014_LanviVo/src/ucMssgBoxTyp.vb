@@ -50,6 +50,11 @@ Public Enum ucMssgBoxTyp
     ok_ = Info
     OKOnly = Info
     Okay = Info
+    Inf = Info
+    Ihinweis = Info
+    ynq = Sicher
+    Warning_JaNein = Sicher
+    Cancel = Fehler
     mssgbtbOK = Fehler
     Info_OK = Info
     Information = Info

@@ -352,24 +352,24 @@ Partial Public Class F_HAB
 
             ' Quantities are kept as text with 3 decimals and conversion factors with 6 decimals.
             ' A DBNull manual flag counts as not manual.
-            cl_Menge.ATTO.Menge = c_format.to_string(dr("MENGE_ATTO"), "0.000")
+            cl_Menge.ATTO.Menge = CalbeTra.c_format.to_string(dr("MENGE_ATTO"), "0.000")
             cl_Menge.ATTO.Manual = If(IsDBNull(dr("MANUEL_ATTO_UFAKT")), False, dr("MANUEL_ATTO_UFAKT"))
-            cl_Menge.ATTO.Ufakt = c_format.to_string(dr("UFAKT_ATTO"), "0.000000")
-            cl_Menge.RM.Menge = c_format.to_string(dr("MENGE_RM"), "0.000")
+            cl_Menge.ATTO.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_ATTO"), "0.000000")
+            cl_Menge.RM.Menge = CalbeTra.c_format.to_string(dr("MENGE_RM"), "0.000")
             cl_Menge.RM.Manual = If(IsDBNull(dr("MANUEL_RM_UFAKT")), False, dr("MANUEL_RM_UFAKT"))
-            cl_Menge.RM.Ufakt = c_format.to_string(dr("UFAKT_RM"), "0.000000")
-            cl_Menge.SRM.Menge = c_format.to_string(dr("MENGE_SRM"), "0.000")
+            cl_Menge.RM.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_RM"), "0.000000")
+            cl_Menge.SRM.Menge = CalbeTra.c_format.to_string(dr("MENGE_SRM"), "0.000")
             cl_Menge.SRM.Manual = If(IsDBNull(dr("MANUEL_SRM_UFAKT")), False, dr("MANUEL_SRM_UFAKT"))
-            cl_Menge.SRM.Ufakt = c_format.to_string(dr("UFAKT_SRM"), "0.000000")
-            cl_Menge.MWH.Menge = c_format.to_string(dr("MENGE_MWH"), "0.000")
+            cl_Menge.SRM.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_SRM"), "0.000000")
+            cl_Menge.MWH.Menge = CalbeTra.c_format.to_string(dr("MENGE_MWH"), "0.000")
             cl_Menge.MWH.Manual = If(IsDBNull(dr("MANUEL_MWH_UFAKT")), False, dr("MANUEL_MWH_UFAKT"))
-            cl_Menge.MWH.Ufakt = c_format.to_string(dr("UFAKT_MWH"), "0.000000")
-            cl_Menge.TRANSP.Menge = c_format.to_string(dr("MENGE_TRANSP"), "0.000")
+            cl_Menge.MWH.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_MWH"), "0.000000")
+            cl_Menge.TRANSP.Menge = CalbeTra.c_format.to_string(dr("MENGE_TRANSP"), "0.000")
             cl_Menge.TRANSP.Manual = If(IsDBNull(dr("MANUEL_TRANSP_UFAKT")), False, dr("MANUEL_TRANSP_UFAKT"))
-            cl_Menge.TRANSP.Ufakt = c_format.to_string(dr("UFAKT_TRANSP"), "0.000000")
-            cl_Menge.LUTRO.Menge = c_format.to_string(dr("MENGE_LUTRO"), "0.000")
+            cl_Menge.TRANSP.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_TRANSP"), "0.000000")
+            cl_Menge.LUTRO.Menge = CalbeTra.c_format.to_string(dr("MENGE_LUTRO"), "0.000")
             cl_Menge.LUTRO.Manual = If(IsDBNull(dr("MANUEL_LUTRO_UFAKT")), False, dr("MANUEL_LUTRO_UFAKT"))
-            cl_Menge.LUTRO.Ufakt = c_format.to_string(dr("UFAKT_LUTRO"), "0.000000")
+            cl_Menge.LUTRO.Ufakt = CalbeTra.c_format.to_string(dr("UFAKT_LUTRO"), "0.000000")
 
             ' If any single unit has a manually set conversion factor, the whole quantity block is
             ' put into manual mode.

@@ -399,7 +399,7 @@ Partial Public Class F_HAB
             ' ucnStk holds. This same calculation appears in the Stk, RindeWert and Laenge
             ' handlers, so keep all three in step.
             Dim klst As String = IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value)
-            ucnMenge.Value = C_hab.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
             ucnMenge_ValueChanged()
         Else
             CalculateDM()
@@ -465,7 +465,7 @@ Partial Public Class F_HAB
     Private Sub ucnRindeWert_ValueChanged() Handles ucnRindeWert.ValueChanged
         If Erfassungsart_EINZELSTAMM_CALC Then
             Dim klst As String = IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value)
-            ucnMenge.Value = C_hab.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
             ucnMenge_ValueChanged()
         End If
         CalculateStkl()
@@ -496,7 +496,7 @@ Partial Public Class F_HAB
     Private Sub ucnLaenge_ValueChanged() Handles ucnLaenge.ValueChanged
         If Erfassungsart_EINZELSTAMM_CALC Then
             Dim klst As String = IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value)
-            ucnMenge.Value = C_hab.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(klst, ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
             ucnMenge_ValueChanged()
         Else
             CalculateDM()

@@ -186,7 +186,7 @@ Partial Public Class F_HAB
                                      ucnDm.Value, ucHabKopf.ucdHab.Value)
 
             ' The stem count is 1 for the IdKlstFstuck class, otherwise the entered count.
-            ucnMenge.Value = MidetorNGcHAB.C_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value),
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value),
                                                                   ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value,
                                                                   tsRindeProzent.IsOn, MengeRundungEinzel)
 

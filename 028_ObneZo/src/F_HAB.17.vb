@@ -223,7 +223,7 @@ Partial Public Class F_HAB
                                      CStr(ucHabKopf.ucdHab.Value))
 
             'Menge
-            ucnMenge.Value = WfpNGcHAB.C_hab.CalculateRundKubatur(CStr(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value)),
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(CStr(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value)),
                                                                  ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value,
                                                                  tsRindeProzent.IsOn, MengeRundungEinzel)
             ' Called directly so that values depending on the quantity follow the recalculated

@@ -4,7 +4,7 @@ Imports WfpLocCore
 Imports ValvaLia
 Imports CalneRio
 
-Imports WfpNGcHAB.C_hab
+Imports WfpTimber.TimberCalculator, ObneZo.c_hab
 
 Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraGrid.Views.Base

@@ -278,7 +278,7 @@ Partial Public Class F_HAB
         Dim StklID As String = uchStkl.ValueID
         Dim OldStklID As String = StklID
         Dim Stkl As String = uchStkl.Value
-        C_hab.CalculateStkl(StklID, Stkl, uchHolzsorte.ValueID, ucnDm.Value, tsRindeProzent.IsOn, ucnRindeWert.Value, uchRindenkennz.ValueID)
+        WfpTimber.TimberCalculator.CalculateStkl(StklID, Stkl, uchHolzsorte.ValueID, ucnDm.Value, tsRindeProzent.IsOn, ucnRindeWert.Value, uchRindenkennz.ValueID)
         ' The control is written back and rechecked only when the computed class ID differs from
         ' the current one.
         If OldStklID <> StklID Then
@@ -479,6 +479,14 @@ Partial Public Class F_HAB
 
     Private Sub uchRelTable1Los_ValueChanged() Handles uchRelTable1Los.ValueChanged
 
+    End Sub
+
+    Private Sub aap(laenge As String, ByRef result As String)
+        ' The height dialog asks for the conversion factor of a length; the other values are the form's.
+        If uchMe.Value = "" Then result = "" : Exit Sub
+        result = cl_HabDll.GetUfakt(uchMe.ValueID, uchHolzart.ValueID, uchHolzsorte.ValueID, uchGkl.ValueID,
+                                    uchRindenkennz.ValueID, laenge, ucnTrocken.Value,
+                                    cl_Menge.ATTO.Menge, ucnKubatur.Value, ucnMenge.Value)
     End Sub
 
 End Class

@@ -248,4 +248,10 @@ Partial Public Class F_HAB
         Call CursorSteuerung("")
     End Sub
 
+    Private Sub ShowAddOnFocusUser(AddonID As Integer)
+        ' After an add-on ran, the form takes the focus back for the user.
+        Activate()
+        Focus()
+    End Sub
+
 End Class

@@ -219,7 +219,7 @@ Partial Public Class F_HAB
         ' One above the largest integer part ucnLaenge can show. Example: size 4 with 1 decimal
         ' gives "999" + 1 = 1000. A split is applied only if the resulting length stays below it.
         Dim dblMindestLaenge As Double = CDbl(StrDup(ucnLaenge.ValueSize - ucnLaenge.ValueDecimal, "9")) + 1
-        Dim ikrt As Integer = InStr(1, ucnDm.Value, strComSep)
+        Dim ikrt As Integer = Microsoft.VisualBasic.InStr(1, ucnDm.Value, strComSep)
         ' Splitting runs only when exactly three digits follow the separator, or, with no
         ' separator, once at least three characters are entered. Shorter input is kept as a plain
         ' diameter.
@@ -279,7 +279,7 @@ Partial Public Class F_HAB
             cl_HabDll.CalculateRinde(uchRindenkennz.ValueID, ucnRindeWert.Value, uchHolzart.ValueID, tsRindeProzent.IsOn, ucnDm.Value, Me.ucHabKopf.ucdHab.Value)
             ' A piece count of 1 is used when the class is IdKlstFstuck. Otherwise the entered
             ' count is used. Bark is calculated first because the volume reads ucnRindeWert.
-            ucnMenge.Value = C_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, MengeRundungEinzel)
             ucnMenge_ValueChanged()
         End If
         CalculateStkl()

@@ -1,7 +1,7 @@
 Imports Com = LanviVo.C_SharedData
 Imports Rights = LanviVo.C_Rights
 Imports Pos = LanviVo.C_Position
-Imports LocCore = MidetorLocCore.C_Loc
+Imports LocCore = WfpLocCore.C_Loc
 Imports DALCore = DorlaVex.C_Data
 Imports NGCom = LanreTo.C_AppSettings
 Imports DXCom = CalbeTra.C_CommGlDxCore
@@ -180,6 +180,12 @@ Partial Public Class F_HAB_Rech_Data
 
         Me.Show()
     End Function
+
+    Private Sub FormIsShown(sender As Object, e As EventArgs)
+        ' Once the form is on screen it waits in browse mode, with the ribbon focused.
+        RemoveHandler Shown, AddressOf FormIsShown
+        rcHAB_Rech_Data.Focus()
+    End Sub
 
     ' Setzt den Focus in einem GridView auf die Row mit dem übergebenen Wert der Spalte "ID"
     ' Return gibt an, ob die Row gefunden wurde

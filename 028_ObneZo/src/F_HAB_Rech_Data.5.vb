@@ -74,7 +74,7 @@ Partial Public Class F_HAB_Rech_Data
     End Sub
 
     Private Sub riceKunde_KeyUp(sender As Object, e As KeyEventArgs) Handles riceKunde.KeyUp
-        RechData_GridKundeHelp("HAB", IdAcl, sender, e)
+        c_hab.RechData_GridKundeHelp("HAB", IdAcl, sender, e)
     End Sub
     Private Sub gvDef_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvDef_Stamm.CustomDrawCell, gvDef_Liste.CustomDrawCell, gvDef_Los.CustomDrawCell, gvDef_Polter.CustomDrawCell
         ' Negative handles are group or new-item rows, which have no data to check.
@@ -203,7 +203,7 @@ Partial Public Class F_HAB_Rech_Data
 
     End Sub
     Private Sub riceVertrag_KeyUp(sender As Object, e As KeyEventArgs) Handles riceVertrag.KeyUp
-        RechData_GridVertragHelp(Me, IdAcl, sender, e)
+        c_hab.RechData_GridVertragHelp(Me, IdAcl, sender, e)
 
     End Sub
     Private Sub gvRech_Def_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles gvDef_Stamm.PopupMenuShowing, gvDef_Liste.PopupMenuShowing, gvDef_Los.PopupMenuShowing, gvDef_Polter.PopupMenuShowing
@@ -220,7 +220,7 @@ Partial Public Class F_HAB_Rech_Data
             Case gvDef_Stamm.Name : strUpd = "EINZEL"
         End Select
         ' The editor opens only if RechData_GridShowEditor allows it for this grid's level.
-        e.Cancel = Not RechData_GridShowEditor(strUpd, sender)
+        e.Cancel = Not c_hab.RechData_GridShowEditor(strUpd, sender)
     End Sub
 
 End Class
