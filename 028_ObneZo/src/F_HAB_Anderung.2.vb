@@ -6,7 +6,7 @@ Partial Public Class F_HAB_Anderung
     'Wird vom Windows Form-Designer benötigt.
 
 #Region "field"
-    Private ReadOnly cl_HabDll As New MidetorNGcHAB.C_hab
+    Private ReadOnly cl_HabDll As New WfpTimber.TimberCalculator
     Private bolChange As Boolean = False
     Private arlFields As New ArrayList
     Private arlUnlockFileds As New ArrayList

@@ -48,7 +48,7 @@ Partial Public Class F_HAB_Mantel
 
     Private HabDatum As String
 
-    Private cl_HabDll As New WfpNGcHAB.C_hab
+    Private cl_HabDll As New WfpTimber.TimberCalculator
 
     ''' <summary>
     ''' The option value 0 falls back to 3 places. IIf evaluates both branches, so GetNumber is read

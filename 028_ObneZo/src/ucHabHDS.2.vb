@@ -202,7 +202,6 @@ Partial Public Class ucHabHDS
             frmParameter = value
         End Set
     End Property
-    Public Event OnCustomAction As DataAction Implements IHabTabControls.OnCustomAction
 
 #End Region
     ''' <summary>

@@ -32,7 +32,7 @@ Partial Public Class ucHabPolter
 
     Private _dtSource As DataTable
 
-    <ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Property DataSource As DataTable
         Get
             ' Inside a property Get, assigning to the property name sets the return value and does
@@ -58,7 +58,7 @@ Partial Public Class ucHabPolter
         frmParameter = pfrmParameter
     End Sub
 
-    <ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Property IdHabKopf As Integer Implements IHabTabControls.IdHabKopf
         Get
             Return _Id_HabKopf
@@ -68,7 +68,7 @@ Partial Public Class ucHabPolter
         End Set
     End Property
 
-    <ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Property IsReadOnly As Boolean Implements IHabTabControls.IsReadOnly
         Get
             ' The tab is read-only when either the main form or the tab itself is read-only.
@@ -79,7 +79,7 @@ Partial Public Class ucHabPolter
         End Set
     End Property
 
-    <ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Property HabTab As String Implements IHabTabControls.HabTab
         Get
             Return _TabName

@@ -103,7 +103,6 @@ Partial Public Class ucHabTabHabdaten
 
 #End Region
 
-	Public Event OnCustomAction As DataAction Implements IHabTabControls.OnCustomAction
 
 	Dim isLoad As Boolean = True
 	Public Sub Run() Implements IHabTabControls.Run

@@ -21,6 +21,8 @@ namespace DevExpress.XtraBars
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
         public bool CausesValidation { get; set; }
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
+        public int LargeImageIndex { get; set; } = -1;
+        public DevExpress.Utils.DefaultBoolean AllowHtmlText { get; set; }
         public event ItemClickEventHandler ItemClick;
         public DevExpress.XtraBars.Ribbon.RibbonItemStyles RibbonStyle { get; set; }
         public bool AllowTextClipping { get; set; } = true;

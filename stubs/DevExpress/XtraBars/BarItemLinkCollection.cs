@@ -7,5 +7,6 @@ namespace DevExpress.XtraBars
     {
         public new BarItem Add(BarItem item) { base.Add(item); return item; }
         public BarItem Add(BarItem item, string keyTip) { return Add(item); }
+        public BarItem Add(BarItem item, bool beginGroup, string keyTip, string dropDownKeyTip, bool visible) { return Add(item); }
     }
 }

@@ -11,5 +11,6 @@ namespace DevExpress.XtraBars
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
         public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
+        public void AddItems(BarItem[] items) { foreach (var item in items) AddItem(item); }
     }
 }

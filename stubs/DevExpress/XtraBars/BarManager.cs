@@ -9,6 +9,8 @@ namespace DevExpress.XtraBars
 {
     public class BarManager : Component, ISupportInitialize
     {
+        /// <summary>The controller whose look the manager's bars take (kept).</summary>
+        public BarAndDockingController Controller { get; set; }
         public BarManager() { Items = new BarItems(); DockControls = new Collection<BarDockControl>(); }
         public BarManager(IContainer container) : this() { if (container != null) container.Add(this); }
         public BarItems Items { get; private set; }

@@ -17,6 +17,9 @@ namespace DevExpress.XtraBars
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
         public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
+        public void ClearLinks() { ItemLinks.Clear(); LinksPersistInfo.Clear(); }
+        /// <summary>Shows the menu for the given bar manager.</summary>
+        public void ShowPopup(BarManager manager, Point screenPos) { Manager = manager; ShowPopup(screenPos); }
         public string Name { get; set; }
         public MenuDrawMode MenuDrawMode { get; set; }
         /// <summary>Raised before the menu shows.</summary>

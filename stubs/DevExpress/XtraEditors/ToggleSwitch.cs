@@ -14,6 +14,8 @@ namespace DevExpress.XtraEditors
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemToggleSwitch Properties { get; private set; }
         public bool IsOn { get { return Checked; } set { Checked = value; } }
+        public object EditValue { get { return IsOn; } set { IsOn = value is bool b && b; } }
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         protected override void OnCheckedChanged(EventArgs e)
         {
             base.OnCheckedChanged(e);

@@ -9,6 +9,7 @@ namespace DevExpress.XtraLayout
     /// <summary>A panel that places each item's control in the item's bounds (group locations add up).</summary>
     public class LayoutControl : Panel, ISupportInitialize
     {
+        public OptionsFocus OptionsFocus { get; } = new OptionsFocus();
         private LayoutControlGroup root;
         public bool AllowCustomization { get; set; } = true;
         public LayoutOptionsCustomizationForm OptionsCustomizationForm { get; } = new LayoutOptionsCustomizationForm();

@@ -6,6 +6,8 @@ namespace DevExpress.XtraLayout
 {
     public class LayoutControlGroup : BaseLayoutItem
     {
+        /// <summary>How the group places its items (kept; the stand-in lays them out as they are).</summary>
+        public DevExpress.XtraLayout.Utils.LayoutMode LayoutMode { get; set; }
         public List<BaseLayoutItem> Items { get; } = new List<BaseLayoutItem>();
         public GroupStyle GroupStyle { get; set; }
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
