@@ -35,6 +35,8 @@ namespace DevExpress.Utils.MVVM
         public event EventHandler<BindingErrorEventArgs> BindingError;
         internal ServiceContainer Services { get; } = new ServiceContainer();
 
+        /// <summary>A service for this context's view model (found by its GetService).</summary>
+        public void RegisterService(object service) { Services.RegisterService(service); }
         public void BeginInit() { }
         public void EndInit() { }
 

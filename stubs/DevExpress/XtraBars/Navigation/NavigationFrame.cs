@@ -8,7 +8,7 @@ using DevExpress.Utils;
 namespace DevExpress.XtraBars.Navigation
 {
     /// <summary>A container that shows one of its pages at a time.</summary>
-    public class NavigationFrame : Panel, ISupportInitialize
+    public class NavigationFrame : Panel, ISupportInitialize, DevExpress.Utils.MVVM.Services.IDocumentAdapterFactory
     {
         NavigationPageBase selected;
         public List<NavigationPageBase> Pages { get; } = new List<NavigationPageBase>();

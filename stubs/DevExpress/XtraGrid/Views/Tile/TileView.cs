@@ -48,5 +48,11 @@ namespace DevExpress.XtraGrid.Views.Tile
         public event EventHandler<ContextItemClickEventArgs> ContextButtonClick;
         public event EventHandler<TileViewContextButtonCustomizeEventArgs> ContextButtonCustomize;
         public event EventHandler<TileViewCustomItemTemplateEventArgs> CustomItemTemplate;
+        /// <summary>Kanban dragging and group buttons are not rebuilt; handlers are kept.</summary>
+        public event EventHandler<ItemDragEventArgs> ItemDrag;
+        public event EventHandler<BeforeItemDropEventArgs> BeforeItemDrop;
+        public event EventHandler<ItemDropEventArgs> ItemDrop;
+        public event EventHandler<GroupFooterButtonClickEventArgs> GroupFooterButtonClick;
+        public event EventHandler<GroupHeaderContextButtonClickEventArgs> GroupHeaderContextButtonClick;
     }
 }
