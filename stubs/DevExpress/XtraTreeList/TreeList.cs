@@ -305,9 +305,12 @@ namespace DevExpress.XtraTreeList
 
         /// <summary>A click on a cell whose editor is a check edit toggles it in place, through a check editor hosted in the
         /// tree (the sender of the item's EditValueChanging and CheckedChanged), if ShowingEditor allows; the cell takes its state.</summary>
+        /// <summary>A click on a node's row.</summary>
+        public event EventHandler<RowClickEventArgs> RowClick;
         protected override void OnNodeMouseClick(TreeNodeMouseClickEventArgs e)
         {
             base.OnNodeMouseClick(e);
+            if (e.Node?.Tag is TreeListNode clicked) RowClick?.Invoke(this, new RowClickEventArgs(e, clicked));
             var hit = CalcHitInfo(e.Location);
             if (e.Button != MouseButtons.Left || hit.Node == null || hit.Column == null) return;
             FocusedNode = hit.Node;
