@@ -29,18 +29,6 @@ namespace DevExpress.XtraRichEdit
         }
         public event BeforeExportEventHandler BeforeExport;
         public RichEditControlOptions Options { get; } = new RichEditControlOptions();
-        readonly System.Collections.Generic.Dictionary<Type, object> services = new System.Collections.Generic.Dictionary<Type, object>();
-        /// <summary>The control's services; the command factory is the control itself until replaced.</summary>
-        public new object GetService(Type serviceType)
-        {
-            if (services.TryGetValue(serviceType, out object s)) return s;
-            return serviceType == typeof(DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService) ? this : base.GetService(serviceType);
-        }
-        public void ReplaceService<T>(T service) { services[typeof(T)] = service; }
-        DevExpress.XtraRichEdit.Commands.RichEditCommand DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService.CreateCommand(DevExpress.XtraRichEdit.Commands.RichEditCommandId id)
-        {
-            return id == DevExpress.XtraRichEdit.Commands.RichEditCommandId.FileSave ? new DevExpress.XtraRichEdit.Commands.SaveDocumentCommand(this) : new DevExpress.XtraRichEdit.Commands.RichEditCommand(this);
-        }
         public object MenuManager { get; set; }
         /// <summary>The document as HTML (paragraphs as lines); setting it loads HTML.</summary>
         public string HtmlText

@@ -30,6 +30,9 @@ namespace DevExpress.XtraEditors.Repository
         internal void RaiseEditValueChanged(object editor) { EditValueChanged?.Invoke(editor, EventArgs.Empty); }
         public event System.Windows.Forms.KeyEventHandler KeyDown;
         public event System.Windows.Forms.KeyPressEventHandler KeyPress;
+        public event System.Windows.Forms.KeyEventHandler KeyUp;
+        public event EventHandler DoubleClick;
+        public event System.ComponentModel.CancelEventHandler Validating;
         public event EventHandler<DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs> QueryProcessKey;
         /// <summary>Hands an in-place editor's key, double-click and validating events on to these settings' events.</summary>
         internal void Attach(System.Windows.Forms.Control editor)

@@ -6,15 +6,6 @@ namespace DevExpress.XtraBars.Docking2010.Views
     {
         public BaseView() { }
         public BaseView(System.ComponentModel.IContainer container) { container?.Add(this); }
-        internal virtual void Build(System.Windows.Forms.Control container)
-        {
-            container.MouseUp += (s, e) =>
-            {
-                if (e.Button != System.Windows.Forms.MouseButtons.Right || PopupMenuShowing == null) return;
-                PopupMenuShowing(this, new PopupMenuShowingEventArgs(null, e.Location));
-            };
-        }
-        /// <summary>Raised before the view's context menu opens (from a right click in the manager's container; the stand-in's view has no menu items of its own).</summary>
-        public event PopupMenuShowingEventHandler PopupMenuShowing;
+        internal virtual void Build(System.Windows.Forms.Control container) { }
     }
 }
