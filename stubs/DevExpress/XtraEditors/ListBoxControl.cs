@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors
         public new event System.EventHandler<ListBoxDrawItemEventArgs> DrawItem;
         protected override void OnDrawItem(DrawItemEventArgs e)
         {
+            base.OnDrawItem(e);
             if (e.Index < 0 || e.Index >= Items.Count) return;
             e.DrawBackground();
             var a = new ListBoxDrawItemEventArgs(e.Graphics, Items[e.Index], e.Bounds, e.Index);
