@@ -1,7 +1,8 @@
 #if DX_STANDIN
-// DX_STANDIN: the vendor's editor internals are not had; a date editor cell whose value is a DateTimeOffset, shown by the grid as text.
+// DX_STANDIN: the settings of a date-time-offset editor are those of a date editor here.
 namespace DevExpress.XtraEditors.Repository {
-    public class RepositoryItemDateTimeOffsetEdit : RepositoryItemDateEdit {}
+    public class RepositoryItemDateTimeOffsetEdit : RepositoryItemDateEdit {
+    }
 }
 #else
 #nullable disable
@@ -248,5 +249,4 @@ namespace DevExpress.XtraEditors.Repository
         }
     }
 }
-
 #endif
