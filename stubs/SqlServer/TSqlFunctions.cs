@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -239,6 +239,29 @@ namespace Microsoft.Data.SqlClient
             {
                 var m = System.Text.RegularExpressions.Regex.Match(Text(a[0]) ?? "", @"^\s*(\w+)");
                 return m.Success ? (object)m.Groups[1].Value : DBNull.Value;
+            }
+        }
+    
+        /// <summary>tsql_geo_coord(wkt, 'X'|'Y'): the first point's X or Y (a point's coordinate).</summary>
+        [SqliteFunction(Name = "tsql_geo_coord", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class GeoCoord : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                var n = WktNumbers(System.Text.RegularExpressions.Regex.Replace(Text(a[0]) ?? "", @"^\s*SRID=\d+;", ""));
+                if (n.Length < 2) return DBNull.Value;
+                return string.Equals(Text(a[1]), "X", StringComparison.OrdinalIgnoreCase) ? n[0] : n[1];
+            }
+        }
+
+        /// <summary>tsql_geo_srid(wkt): the SRID of text written as SRID=n;WKT, else NULL.</summary>
+        [SqliteFunction(Name = "tsql_geo_srid", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GeoSrid : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                var m = System.Text.RegularExpressions.Regex.Match(Text(a[0]) ?? "", @"^\s*SRID=(\d+);");
+                return m.Success ? (object)long.Parse(m.Groups[1].Value) : DBNull.Value;
             }
         }
     }

@@ -4,8 +4,10 @@ using System.Windows.Forms;
 namespace DevExpress.XtraEditors
 {
     /// <summary>A panel of a SplitContainerControl: fills the split container's own panel and keeps its MinSize.</summary>
-    public class SplitGroupPanel : Panel
+    public class SplitGroupPanel : Panel, System.ComponentModel.ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public SplitGroupPanel() { Dock = DockStyle.Fill; }
         public int MinSize { get; set; }
     }
