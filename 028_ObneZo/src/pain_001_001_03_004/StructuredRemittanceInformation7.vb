@@ -1,6 +1,7 @@
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel.DataAnnotations
 Imports System.Xml.Serialization
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_001_001_03_004
     '''<summary>
     '''" Details of the items being paid/remitted for use with STP across the payment chain "

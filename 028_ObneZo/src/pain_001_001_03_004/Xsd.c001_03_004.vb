@@ -1,5 +1,6 @@
 Imports System.ComponentModel.DataAnnotations
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_001_001_03_004
 ''' <summary>
 ''' Contact details for a party. Value-type members need their Specified flag before they are

@@ -6,6 +6,7 @@ Imports System.Collections.ObjectModel
 Imports System.ComponentModel.DataAnnotations
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_001_001_03_004
 ''' <summary>
 ''' Tax section of a payment. XmlSerializer writes the elements in the order the properties are

@@ -8,6 +8,7 @@ Imports System.Xml.Serialization
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel.DataAnnotations
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_001_001_03_004
 
     ''' <summary>

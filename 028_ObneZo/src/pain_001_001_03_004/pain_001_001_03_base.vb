@@ -1,5 +1,6 @@
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_001_001_03_004
 
 

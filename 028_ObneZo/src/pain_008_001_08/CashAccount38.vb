@@ -3,6 +3,7 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.CodeDom.Compiler
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
 ''' <summary>
 ''' Cash account. Members left null, other than Id, are not written to the XML.

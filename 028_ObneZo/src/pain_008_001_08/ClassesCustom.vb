@@ -2,6 +2,7 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.Collections.ObjectModel
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
     ''' <summary>
     ''' Maps to the DirectDebitTransaction10 type in the pain.008.001.08 namespace. XmlSerializer

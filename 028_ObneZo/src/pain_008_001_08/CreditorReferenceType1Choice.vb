@@ -3,6 +3,7 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.CodeDom.Compiler
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
 <Serializable()>
 <GeneratedCode("XmlSchemaClassGenerator", "2.1.1144.0")>

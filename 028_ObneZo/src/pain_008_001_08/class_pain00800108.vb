@@ -3,6 +3,7 @@ Imports System.Xml.Serialization
 Imports System.ComponentModel
 Imports System.Collections.ObjectModel
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
 ''' <summary>
 ''' Choice between a coded and a proprietary name of the identification scheme of an account.

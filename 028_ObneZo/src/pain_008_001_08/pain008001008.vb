@@ -2,6 +2,7 @@ Imports System.Collections.ObjectModel
 Imports System.ComponentModel.DataAnnotations
 Imports System.Xml.Serialization
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
 ''' <summary>
 ''' One batch of direct debits. XmlSerializer writes elements in the order the properties are

@@ -4,6 +4,7 @@ Imports System.ComponentModel.DataAnnotations
 Imports System.Xml.Serialization
 Imports System.Collections.ObjectModel
 
+Imports ObneZo.pain_001_001_03_003
 Namespace pain_008_001_08
     
     ''' <summary>
