@@ -167,7 +167,7 @@ Partial Public Class F_RechJournal
                             },
                             .SeqTp = pain_008_001_08.SequenceType3Code.Rcur
                         },
-                        .ReqdColltnDt = CDate(.Item("DATUM")),
+                        .ReqdColltnDt = CDate(pDtByRef.Rows(i).Item("DATUM")),
                         .Cdtr = New pain_008_001_08.PartyIdentification135 With {
                             .Nm = KontoInHaber
                         },
@@ -187,13 +187,13 @@ Partial Public Class F_RechJournal
                 ' its default value. The creditor ID is carried as UltmtCdtr private
                 ' identification.
                 myDocument.CstmrDrctDbtInitn.PmtInf.Last.DrctDbtTxInf.Add(New pain_008_001_08.DirectDebitTransactionInformation23 With {
-                    .PmtId = New pain_008_001_08.PaymentIdentification6 With {.EndToEndId = .Item("ADRNR").ToString},
+                    .PmtId = New pain_008_001_08.PaymentIdentification6 With {.EndToEndId = pDtByRef.Rows(i).Item("ADRNR").ToString},
                     .InstdAmt = New pain_008_001_08.ActiveOrHistoricCurrencyAndAmount With {.Ccy = "EUR",
-                        .Value = c_format.to_string(.Item("BETRAG_BANKEINZUG"), "0.00")
+                        .Value = c_format.to_string(pDtByRef.Rows(i).Item("BETRAG_BANKEINZUG"), "0.00")
                     },
                     .DrctDbtTx = New pain_008_001_08.DirectDebitTransaction10 With {
                         .MndtRltdInf = New pain_008_001_08.MandateRelatedInformation14 With {
-                            .MndtId = .Item("ADRNR").ToString,
+                            .MndtId = pDtByRef.Rows(i).Item("ADRNR").ToString,
                             .DtOfSgntr = Now.Date,
                             .AmdmntIndSpecified = True
                         }
@@ -206,12 +206,12 @@ Partial Public Class F_RechJournal
                         }
                     },
                     .DbtrAcct = New pain_008_001_08.CashAccount38 With {
-                        .Id = New pain_008_001_08.AccountIdentification4Choice With {.Iban = .Item("IBAN").ToString.Replace(" ", "")}
+                        .Id = New pain_008_001_08.AccountIdentification4Choice With {.Iban = pDtByRef.Rows(i).Item("IBAN").ToString.Replace(" ", "")}
                     },
-                    .DbtrAgt = New pain_008_001_08.BranchAndFinancialInstitutionIdentification6 With {.FinInstnId = New pain_008_001_08.FinancialInstitutionIdentification18 With {.Bicfi = .Item("BIC").ToString}},
-                    .Dbtr = New pain_008_001_08.PartyIdentification135 With {.Nm = .Item("KONTOINHABER")},
+                    .DbtrAgt = New pain_008_001_08.BranchAndFinancialInstitutionIdentification6 With {.FinInstnId = New pain_008_001_08.FinancialInstitutionIdentification18 With {.Bicfi = pDtByRef.Rows(i).Item("BIC").ToString}},
+                    .Dbtr = New pain_008_001_08.PartyIdentification135 With {.Nm = pDtByRef.Rows(i).Item("KONTOINHABER")},
                     .RmtInf = New pain_008_001_08.RemittanceInformation16 With {.Ustrd = New Collection(Of String) From {
-                            Strings.Left(IIf(.Item("VERWENDUNGSZWECK").ToString = "", "BelegNr.:" & .Item("NUMMER").ToString & " KNr.:" & .Item("ADRNR").ToString, .Item("VERWENDUNGSZWECK").ToString).Replace("&", " "), 140)
+                            Strings.Left(IIf(pDtByRef.Rows(i).Item("VERWENDUNGSZWECK").ToString = "", "BelegNr.:" & pDtByRef.Rows(i).Item("NUMMER").ToString & " KNr.:" & pDtByRef.Rows(i).Item("ADRNR").ToString, pDtByRef.Rows(i).Item("VERWENDUNGSZWECK").ToString).Replace("&", " "), 140)
                     }}
                 })
 
@@ -264,7 +264,7 @@ Partial Public Class F_RechJournal
                         .PmtInfId = "D00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString,
                         .PmtMtd = pain_001_001_03_003.PaymentMethod3Code.Trf,
                         .PmtTpInf = New pain_001_001_03_003.PaymentTypeInformation19 With {.SvcLvl = New pain_001_001_03_003.ServiceLevel8Choice With {.Cd = "SEPA"}},
-                        .ReqdExctnDt = CDate(If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, .Item("DATUM"))),
+                        .ReqdExctnDt = CDate(If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, pDtByRef.Rows(i).Item("DATUM"))),
                         .Dbtr = New pain_001_001_03_003.PartyIdentification32 With {.Nm = KontoInHaber},
                         .DbtrAcct = New pain_001_001_03_003.CashAccount16 With {.Id = New pain_001_001_03_003.AccountIdentification4Choice With {.Iban = uctIBAN.Value.Replace(" ", "")}},
                         .DbtrAgt = New pain_001_001_03_003.BranchAndFinancialInstitutionIdentification4 With {.FinInstnId = New pain_001_001_03_003.FinancialInstitutionIdentification7 With {.Bic = uctBIC.Value}}
@@ -277,18 +277,18 @@ Partial Public Class F_RechJournal
                     .Amt = New pain_001_001_03_003.AmountType3Choice With {
                         .InstdAmt = New pain_001_001_03_003.ActiveOrHistoricCurrencyAndAmount With {
                             .Ccy = "EUR",
-                            .Value = c_format.to_string(.Item("BETRAG_BANKEINZUG"), "0.00")
+                            .Value = c_format.to_string(pDtByRef.Rows(i).Item("BETRAG_BANKEINZUG"), "0.00")
                         }
                     },
                     .CdtrAcct = New pain_001_001_03_003.CashAccount16 With {
-                        .Id = New pain_001_001_03_003.AccountIdentification4Choice With {.Iban = .Item("IBAN").ToString.Replace(" ", "")}
+                        .Id = New pain_001_001_03_003.AccountIdentification4Choice With {.Iban = pDtByRef.Rows(i).Item("IBAN").ToString.Replace(" ", "")}
                     },
-                    .CdtrAgt = New pain_001_001_03_003.BranchAndFinancialInstitutionIdentification4 With {.FinInstnId = New pain_001_001_03_003.FinancialInstitutionIdentification7 With {.Bic = If(.Item("BIC").ToString = "", "NOTPROVIDED", .Item("BIC").ToString)}},
+                    .CdtrAgt = New pain_001_001_03_003.BranchAndFinancialInstitutionIdentification4 With {.FinInstnId = New pain_001_001_03_003.FinancialInstitutionIdentification7 With {.Bic = If(pDtByRef.Rows(i).Item("BIC").ToString = "", "NOTPROVIDED", pDtByRef.Rows(i).Item("BIC").ToString)}},
                     .Cdtr = New pain_001_001_03_003.PartyIdentification32 With {
-                        .Nm = .Item("KONTOINHABER")
+                        .Nm = pDtByRef.Rows(i).Item("KONTOINHABER")
                     },
                     .RmtInf = New pain_001_001_03_003.RemittanceInformation5 With {.Ustrd = New Collection(Of String) From {
-                            Strings.Left(IIf(.Item("VERWENDUNGSZWECK").ToString = "", "BelegNr.:" & .Item("NUMMER").ToString & " KNr.:" & .Item("ADRNR").ToString, .Item("VERWENDUNGSZWECK").ToString).Replace("&", " "), 140)
+                            Strings.Left(IIf(pDtByRef.Rows(i).Item("VERWENDUNGSZWECK").ToString = "", "BelegNr.:" & pDtByRef.Rows(i).Item("NUMMER").ToString & " KNr.:" & pDtByRef.Rows(i).Item("ADRNR").ToString, pDtByRef.Rows(i).Item("VERWENDUNGSZWECK").ToString).Replace("&", " "), 140)
                     }}
                 })
 

@@ -48,4 +48,18 @@ End Class
 <XmlType("SupplementaryData1", [Namespace]:="urn:iso:std:iso:20022:tech:xsd:pain.008.001.08")>
 Public Class SupplementaryData1
 End Class
+<Serializable()>
+<XmlRoot("Document", [Namespace]:="urn:iso:std:iso:20022:tech:xsd:pain.008.001.08", IsNullable:=False)>
+<XmlType("Document", [Namespace]:="urn:iso:std:iso:20022:tech:xsd:pain.008.001.08")>
+Public Class Document
+	<XmlElement("CstmrDrctDbtInitn")>
+	Public Property CstmrDrctDbtInitn As CustomerDirectDebitInitiationV08
+End Class
+
+<Serializable()>
+<XmlType("AccountIdentification4Choice", [Namespace]:="urn:iso:std:iso:20022:tech:xsd:pain.008.001.08")>
+Public Class AccountIdentification4Choice
+	<XmlElement("IBAN")>
+	Public Property Iban As String
+End Class
 End Namespace
