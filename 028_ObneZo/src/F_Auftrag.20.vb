@@ -20,7 +20,6 @@ Partial Public Class F_Auftrag
 
 #Region " Deklaration "
 
-    Private ReadOnly Property MapControl As GMapControl
 
 #End Region
 

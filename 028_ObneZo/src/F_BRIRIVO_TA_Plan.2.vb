@@ -8,8 +8,6 @@ Partial Public Class F_BRIRIVO_TA_Plan
    Private WithEvents badc As DevExpress.XtraBars.BarAndDockingController
 
 #Region "Member"
-   Private bolLoad As Boolean
-   Private bolReadOnly As Boolean
 
 #End Region
 

@@ -744,4 +744,23 @@ Partial Class F_Imp_Kopf_MIDETOR
         PerformLayout()
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
+    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgKonfiguration As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents sbDel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents sbAdd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcMain As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents gcform As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+
 End Class

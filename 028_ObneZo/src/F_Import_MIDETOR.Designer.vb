@@ -820,4 +820,29 @@ Partial Class F_Import_MIDETOR
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents bbiZuordnungHabDaten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bbiZuordnungKopfDaten As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiDetail As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiImport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
+    Friend WithEvents rpgZuordnungHabDaten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgZuordnungKopfDaten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcHAB As DevExpress.XtraGrid.GridControl
+    Friend WithEvents RepositoryItemCalcEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents gcImpFile As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvImpFile As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
+    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
+
 End Class

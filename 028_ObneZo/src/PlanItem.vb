@@ -42,17 +42,6 @@ Public Class PlanItemFieldCollection
     End Function
 
 End Class
-Public Enum PlanItemState
-    Unchanged
-    Modified
-    ToAdd
-    ToDelete
-End Enum
-Public Enum PlanItemTyp
-    TYP_INVALID = 0
-    TYP_AUFTRAG = 1
-    TYP_BEM = 2
-End Enum
 Public Class PlanItem
 
     Public Sub New(sourceRow As DataRow)

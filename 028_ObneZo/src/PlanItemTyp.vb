@@ -5,4 +5,7 @@ Public Enum PlanItemTyp As Integer
     None = 0
     Auftrag = 1
     BemerkungDay = 2
+    TYP_INVALID = None
+    TYP_AUFTRAG = Auftrag
+    TYP_BEM = BemerkungDay
 End Enum
