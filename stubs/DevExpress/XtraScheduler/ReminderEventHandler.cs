@@ -3,5 +3,5 @@ using System;
 
 namespace DevExpress.XtraScheduler
 {
-    public delegate void ReminderEventHandler(object sender, ReminderBaseEventArgs e);
+    public delegate void ReminderEventHandler(object sender, ReminderEventArgs e);
 }

@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraCharts.Axis.
+
+namespace DevExpress.XtraCharts
+{
+    public class Axis
+    {
+        public AxisLabel Label { get; } = new AxisLabel();
+    }
+}
