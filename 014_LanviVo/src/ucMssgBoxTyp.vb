@@ -178,6 +178,7 @@ Public Enum ucMssgBoxTyp
     ThrowError = Fehler
     Warningo = Fehler
     mbIconStop = Fehler
+    StopError = Fehler
     ucExclamation_OK = Fehler
     ucMsgX = Fehler
     ucOK_Tmi = Fehler

@@ -461,8 +461,8 @@ Partial Class ucPDF
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents pvPdf As DevExpress.XtraPdfViewer.PdfViewer
-    Friend WithEvents rcPdf As DevExpress.XtraBars.Ribbon.RibbonControl
+    Public WithEvents pvPdf As DevExpress.XtraPdfViewer.PdfViewer
+    Public WithEvents rcPdf As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents PdfFileOpenBarItem1 As DevExpress.XtraPdfViewer.Bars.PdfFileOpenBarItem
     Friend WithEvents PdfFilePrintBarItem1 As DevExpress.XtraPdfViewer.Bars.PdfFilePrintBarItem
     Friend WithEvents PdfPreviousPageBarItem1 As DevExpress.XtraPdfViewer.Bars.PdfPreviousPageBarItem

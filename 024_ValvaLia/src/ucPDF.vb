@@ -100,6 +100,30 @@ Public Class ucPDF
 
     Dim DokProc As dokProcessor
 
+    ''' <summary>File name offered when the shown document is saved (the program's document panels set it).</summary>
+    Public Property docName As String = ""
+
+    Private zoomKey As String = ""
+    Private Shared ReadOnly zoomModes As New Dictionary(Of String, PdfZoomMode)
+
+    ''' <summary>
+    ''' Gives each kind of panel (pKey) its own zoom mode for the session: the one it had when its
+    ''' last panel went, fit to width the first time.
+    ''' </summary>
+    Public Sub Zoom(pKey As String)
+        zoomKey = pKey
+        Dim mode As PdfZoomMode
+        pvPdf.ZoomMode = If(zoomModes.TryGetValue(pKey, mode), mode, PdfZoomMode.FitToWidth)
+    End Sub
+
+    Public Sub ShowRibbonBar(pVisible As Boolean)
+        rcPdf.Visible = pVisible
+    End Sub
+
+    Private Sub ucPDF_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If zoomKey <> "" Then zoomModes(zoomKey) = pvPdf.ZoomMode
+    End Sub
+
     Public ReadOnly Property bolChange() As Boolean
         Get
             Return _bolChange
@@ -396,6 +420,7 @@ Public Class ucPDF
             saveFileDialog1.ValidateNames = True
             saveFileDialog1.Filter = "PDF Files (*.pdf)|*.pdf"
             saveFileDialog1.RestoreDirectory = True
+            saveFileDialog1.FileName = docName
             If (saveFileDialog1.ShowDialog() = DialogResult.OK) Then
                 outputFilePath = saveFileDialog1.FileName
                 File.Copy(DokProc.PdfName, outputFilePath, True)

@@ -17,7 +17,8 @@ Public Class ucVertragPDF
     ''' <summary>Shows the PDF file at this path.</summary>
     Public WriteOnly Property PDFfile As String
         Set(value As String)
-            ShowBytes(IO.File.ReadAllBytes(value), value.Substring(value.LastIndexOf("\") + 1))
+            docName = IO.Path.GetFileNameWithoutExtension(value.Substring(value.LastIndexOf("\") + 1))
+            Run(value, Nothing)
         End Set
     End Property
 End Class
