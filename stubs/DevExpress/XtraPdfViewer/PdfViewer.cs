@@ -38,6 +38,23 @@ namespace DevExpress.XtraPdfViewer
             PageCount = dp.Document.Pages.Count;
             Invalidate();
         }
+        /// <summary>Prints the open document on the settings' printer, a page for each of its pages (the stand-in renders no PDF content: each page carries its number).</summary>
+        public void Print(DevExpress.Pdf.PdfPrinterSettings settings)
+        {
+            if (DocumentBytes == null) return;
+            using (var doc = new System.Drawing.Printing.PrintDocument())
+            {
+                if (settings != null && settings.Settings != null) doc.PrinterSettings = settings.Settings;
+                int page = 0;
+                doc.PrintPage += (s, e) =>
+                {
+                    page++;
+                    e.Graphics.DrawString(page + " / " + PageCount, System.Windows.Forms.Control.DefaultFont, System.Drawing.Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Bottom);
+                    e.HasMorePages = page < PageCount;
+                };
+                doc.Print();
+            }
+        }
         public void CloseDocument() { DocumentBytes = null; PageCount = 0; Invalidate(); }
         /// <summary>Writes the open document's bytes to the file.</summary>
         public void SaveDocument(string path) { if (DocumentBytes != null) File.WriteAllBytes(path, DocumentBytes); }

@@ -7,6 +7,9 @@ namespace DevExpress.XtraTab
     {
         public void BeginInit() { }
         public void EndInit() { }
+        /// <summary>Holds the layout while pages change; EndUpdate lays them out again.</summary>
+        public void BeginUpdate() { SuspendLayout(); }
+        public void EndUpdate() { ResumeLayout(true); }
         XtraTabPage lastPage;
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
