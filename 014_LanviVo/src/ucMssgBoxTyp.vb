@@ -205,4 +205,13 @@ Public Enum ucMssgBoxTyp
     MsgBoxInfo = Info
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
+    ''' <summary>
+    ''' Names 028's forms pass (F_BM, F_OBRINO_Massnahme, F_Vertrag, F_Auftrag, ucKopf_edit).
+    ''' </summary>
+    tcInfo = Info
+    Informations = Info
+    ucMB_Info = Info
+    vbQuestionMssgBox = Sicher
+    vbExlameMssgBox = Fehler
+    Ausrufezeichen = Fehler
 End Enum
