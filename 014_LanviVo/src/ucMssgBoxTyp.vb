@@ -204,4 +204,23 @@ Public Enum ucMssgBoxTyp
     MsgBoxInfo = Info
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
+    ''' <summary>
+    ''' Names the invoice, quote and order forms of 028_ObneZo pass.
+    ''' </summary>
+    Ausrufezeichen = Fehler
+    ExclamationCritical = Fehler
+    FE_Ok = Fehler
+    PromtWarningCancel = Fehler
+    vbExlameMssgBox = Fehler
+    IN_Ok = Info
+    Meldung = Info
+    Mssg_Ok_Info = Info
+    Zeigen = Info
+    ucMbOk = Info
+    vbHinweiszu = Info
+    vbhinweis = Info
+    SI_Yes_No = Sicher
+    YesNoQuestion = Sicher
+    ucMbYesNo = Sicher
+    vbQuestionMssgBox = Sicher
 End Enum

@@ -1,3 +1,4 @@
+Imports ValvaLia
 Imports System.Data.SqlClient
 Imports System.Net.Mime.MediaTypeNames
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement.Tab

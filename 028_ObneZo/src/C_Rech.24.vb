@@ -1,3 +1,4 @@
+Imports DorlaVex.C_Data
 Imports LanviVo
 Imports CalbeTra
 Imports DorlaVex

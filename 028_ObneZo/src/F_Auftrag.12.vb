@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports System.Drawing.Printing
 Imports DevExpress.LookAndFeel
 Imports DevExpress.Utils

@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports CalbeTra
 Imports System.IO.Path
 Imports ObraBex
@@ -20,7 +21,6 @@ Partial Public Class F_Auftrag
 
 #Region " Deklaration "
 
-    Private ReadOnly Property MapControl As GMapControl
 
 #End Region
 

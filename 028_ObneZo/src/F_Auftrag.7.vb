@@ -1,3 +1,4 @@
+Imports C_Layout = JalviVia.C_Layout
 Imports System.ComponentModel
 Imports DevExpress.Pdf.Native.BouncyCastle.Asn1
 Imports DevExpress.Pdf.Native.BouncyCastle.Crypto.Macs

@@ -554,5 +554,106 @@ Partial Public Class F_Rech_AutomAbrech
     ucZusTextRTF_edit.Dispose()
 
   End Sub
+  Private Sub F_Rech_AutomAbrech_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    C_Focus.SetFocus(Me, gcMain)
+  End Sub
+
+  ''' <summary>
+  ''' Fills bsiModelle with the grouping models (relation AUTOM_RECH_GROUP) that bbiNeu hands to
+  ''' C_Rech.NewAbrechnung; a negative ID selects the relation's standard model, as in F_Rech_Autom_Group.
+  ''' </summary>
+  Private Function InitModelle(ID_MODELS As Integer) As Boolean
+    Dim bolIsInit As Boolean = False
+    If ID_MODELS < 0 Then
+      Dim dtModels As DataTable = C_Data.Table(C_Uni.StandardModel("AUTOM_RECH_GROUP"))
+      If dtModels.Rows.Count > 0 Then ID_MODELS = CInt("0" & dtModels.Rows(0)(0).ToString)
+    End If
+    bsiModelle.ItemLinks.Clear()
+    Dim boiDefault As New BarButtonItem(rcRechWaren.Manager, C_Loc.LoadColString(0, "214", "")("214"))
+    AddHandler boiDefault.ItemClick, AddressOf Model_Changed
+    boiDefault.Tag = ""
+    boiDefault.Name = 0
+    Dim boiLink = bsiModelle.AddItem(boiDefault)
+    Dim dt As DataTable = C_Data.Table("midetor_MODELS_REL_SEL", New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID_USER", C_SharedData.ID_User),
+                                     C_Data.ParBindInt32("ID_ACL", C_SharedData.ID_ACL), C_Data.ParBindNVarCh("RELATION", 70, "AUTOM_RECH_GROUP")})
+    For i = 0 To dt.Rows.Count - 1
+      Dim boi As New BarButtonItem(rcRechWaren.Manager, dt.Rows(i)("NAME").ToString)
+      boi.Tag = dt.Rows(i)("MODEL").ToString
+      boi.Name = dt.Rows(i)("ID").ToString
+      If dt.Rows(i)("ID").ToString = ID_MODELS.ToString Then
+        boiLink = bsiModelle.AddItem(boi)
+        bolIsInit = True
+      Else
+        bsiModelle.AddItem(boi)
+      End If
+      AddHandler boi.ItemClick, AddressOf Model_Changed
+    Next
+    Call Model_Changed(boiLink, Nothing)
+    Return bolIsInit
+  End Function
+
+  Private Sub Model_Changed(sender As Object, e As ItemClickEventArgs)
+    Dim item As BarItem = If(e Is Nothing, sender.Item, e.Item)
+    bsiModelle.Caption = item.Caption
+    bsiModelle.Tag = item.Tag
+    bsiModelle.Name = item.Name
+  End Sub
+
+  Private Sub bbiAutomatGroup_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAutomatGroup.ItemClick
+    Dim ID_MODELS As Integer = IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0)
+    With New F_Rech_Autom_Group
+      .Run(ID_MODELS)
+      .Dispose()
+    End With
+    InitModelle(ID_MODELS)
+  End Sub
+
+  ''' <summary>
+  ''' The ID of the focused invoice, or 0 (with the "nothing selected" message) when there is none.
+  ''' </summary>
+  Private Function FocusedRechKopf() As Integer
+    If gvMain.FocusedRowHandle < 0 OrElse gvAbr.FocusedRowHandle < 0 Then
+      C_MssgBox.Meldung("FE-GL-01", ucMssgBoxTyp.Critical, "", "")
+      Return 0
+    End If
+    Dim id As Integer = CInt(gvMain.GetFocusedRowCellValue("ID"))
+    ' An invoice open in its own form is left alone, as in bbiLoschen.
+    If c_mdiRun.RunF_Rech_isOpen(id) Then Return 0
+    Return id
+  End Function
+
+  Private Sub bbiVertrag_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiVertrag.ItemClick
+    Dim id As Integer = FocusedRechKopf()
+    If id <> 0 AndAlso C_Rech.AuswahlVertrag(Me, id, False, "") Then
+      C_Rech.MakeTaxes(id)
+      RefreshGrid()
+      bolChange = True
+    End If
+  End Sub
+
+  Private Sub bbiAbschlag_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbschlag.ItemClick
+    Dim id As Integer = FocusedRechKopf()
+    If id <> 0 AndAlso F_Abschlagszahlung.Run(id, False, "") Then
+      C_Rech.MakeTaxes(id)
+      RefreshGrid()
+      bolChange = True
+    End If
+  End Sub
+
+  Private Sub bbiTabellen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiTabellen.ItemClick
+    Dim id As Integer = FocusedRechKopf()
+    If id <> 0 AndAlso C_Rech.ArtikelSpalte(id, C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = " & CInt(gvAbr.GetFocusedRowCellValue("ID"))).Rows(0)(0).ToString, "") Then
+      RefreshGrid()
+      bolChange = True
+    End If
+  End Sub
+
+  Private Sub bbiStorno_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiStorno.ItemClick
+    Dim id As Integer = FocusedRechKopf()
+    If id <> 0 AndAlso C_Rech.Storno(Me, id, False, True, New ArrayList, C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False) Then
+      RefreshGrid()
+      bolChange = True
+    End If
+  End Sub
 #End Region
 End Class

@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports LanviVo
 Imports LanviVo.c_grid
 Imports JalviVia

@@ -1,3 +1,4 @@
+Imports C_Layout = JalviVia.C_Layout
 Imports LanviVo
 Imports JalviVia
 Imports ObraBex

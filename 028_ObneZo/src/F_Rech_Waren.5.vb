@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports DevExpress.XtraGrid.Views.Base
 Imports LanviVo
 Imports DorlaVex

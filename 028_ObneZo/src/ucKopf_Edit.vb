@@ -107,11 +107,6 @@ Partial Public Class ucKopf_edit
     ''' Date.MinValue.
     ''' </summary>
     Dim DatumStorno As Nullable(Of Date)
-    ''' <summary>
-    ''' Private auto-properties with no extra logic; both are Nothing until assigned.
-    ''' </summary>
-    Private Property UpdStornoRECH_KOPF As String
-    Private Property UpdStornoRECH_FREE As String
     Private bolGesperrt As Boolean
     ''' <summary>
     ''' Can be set only during construction, so whether the page runs as a wizard step cannot

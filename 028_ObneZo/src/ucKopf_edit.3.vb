@@ -1,4 +1,5 @@
 Option Explicit On
+Imports C_Layout = JalviVia.C_Layout
 
 Imports DevExpress.XtraBars
 Imports ObneZo.LanreTo

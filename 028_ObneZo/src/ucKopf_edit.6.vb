@@ -1,4 +1,5 @@
 Option Explicit On
+Imports C_Layout = LanviVo.C_Layout
 #Region "Imports"
 
 Imports DevExpress.Utils

@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports DevExpress.ClipboardSource.SpreadsheetML
 Imports DevExpress.Utils.VisualEffects
 Imports DevExpress.XtraBars
