@@ -1,6 +1,6 @@
 Imports LanviVo.C_MssgBox
 Imports MidetorLocCore.C_Loc
-Imports MidetorNGgen.C_Gen
+Imports WfpNGgen.C_Gen
 Imports CalbeTra.c_format
 Imports DorlaVex.C_Data
 

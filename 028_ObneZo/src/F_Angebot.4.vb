@@ -1,3 +1,4 @@
+Imports ObneZo.C_Angebot
 Imports LanviVo
 Imports DorlaVex
 Imports MidetorLocCore

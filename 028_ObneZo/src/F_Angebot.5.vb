@@ -1,3 +1,4 @@
+Imports WfpSVGImageGallery
 Imports System.Data.Common
 Imports DevExpress.Utils
 Imports DevExpress.XtraBars

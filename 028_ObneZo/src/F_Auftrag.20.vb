@@ -1,3 +1,5 @@
+Imports CylaRa
+Imports ObneZo.c_verm
 Imports C_Layout = LanviVo.C_Layout
 Imports CalbeTra
 Imports System.IO.Path

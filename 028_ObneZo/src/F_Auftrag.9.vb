@@ -1,3 +1,4 @@
+Imports ObneZo.c_mdiRun
 Imports System.IO
 Imports DevExpress.Data.Utils
 Imports DevExpress.Utils

@@ -1,3 +1,4 @@
+Imports ObneZo.c_hab
 Imports LanviVo
 Imports LanviVo.C_MssgBox
 Imports LanviVo.C_Rights

@@ -1,3 +1,4 @@
+Imports WfpNGgen.C_Gen
 Imports System.ComponentModel
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors

@@ -1,3 +1,4 @@
+Imports WfpSVGImageGallery
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraGrid.Localization

@@ -1,3 +1,5 @@
+Imports LanviVo.C_Position
+Imports LanviVo.C_Optionen
 Imports CalbeTra.C_ColString
 Imports JalviVia.C_GridDX
 Imports LanviVo

@@ -2,12 +2,12 @@ Option Explicit On
 Imports C_Layout = JalviVia.C_Layout
 
 Imports DevExpress.XtraBars
-Imports ObneZo.LanreTo
-Imports ObneZo.CalneRio
-Imports ObneZo.DorlaVex
-Imports ObneZo.CalbeTra
-Imports ObneZo.JalviVia
-Imports ObneZo.MidetorLocCore
+Imports LanreTo
+Imports CalneRio
+Imports DorlaVex
+Imports CalbeTra
+Imports JalviVia
+Imports MidetorLocCore
 
 Partial Public Class ucKopf_edit
     Inherits ObneZo.BaseWizzardPage

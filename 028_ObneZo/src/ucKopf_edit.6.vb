@@ -1,4 +1,5 @@
 Option Explicit On
+Imports DorlaVex.C_Data
 Imports C_Layout = LanviVo.C_Layout
 #Region "Imports"
 
