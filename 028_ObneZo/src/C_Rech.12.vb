@@ -320,7 +320,7 @@ Partial Public Class C_Rech
     ''' <summary>
     ''' Prices are reapplied only when the editor reports True.
     ''' </summary>
-    Public Shared Function ShowHolz(ByRef pParentFormByRef As Object, pIdRechKopf As Integer, pAddCaption As String) As Boolean
+    Public Shared Function ShowHolz(ByRef pParentFormByRef As Object, pIdRechKopf As Integer, Optional pAddCaption As String = "") As Boolean
         Dim vfrm As New F_IZ_Ribb
         ShowHolz = vfrm.RunMDI("RECH_HDS", pIdRechKopf, False, pAddCaption)
         If ShowHolz Then

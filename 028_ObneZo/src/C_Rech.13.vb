@@ -189,7 +189,7 @@ Partial Public Class C_Rech
         Return AuswahlAdr(pReadOnly, pIdRechKopf, pStrIZ, pKatTyp, pAddCaption, "")
     End Function
 
-    Public Shared Function AuswahlVertrag(ByRef pParentFormByRef As Object, pIDRechKopf As Integer, pOnlyExistsArtikel As Boolean, pAddCaption As String) As Boolean
+    Public Shared Function AuswahlVertrag(ByRef pParentFormByRef As Object, pIDRechKopf As Integer, Optional pOnlyExistsArtikel As Boolean = False, Optional pAddCaption As String = "") As Boolean
         Return AuswahlVertrag(pParentFormByRef, pIDRechKopf, pOnlyExistsArtikel, pAddCaption, False)
     End Function
     Public Shared Function AuswahlVertrag(ByRef pParentFormByRef As Object, pIdRechKopf As Integer, pOnlyExistsArtikel As Boolean, pAddCaption As String, pShowMsq As Boolean) As Boolean

@@ -101,7 +101,7 @@ Partial Public Class C_Rech
         dt = Nothing
     End Sub
 
-    Public Shared Function CreateRechnungDocument(ByVal pIRechKopf As Integer, ByVal pReportTyp As ReportTyp, ByVal pStrReportTemplatePath As String) As DevExpress.XtraReports.UI.XtraReport
+    Public Shared Function CreateRechnungDocument(ByVal pIRechKopf As Integer, ByVal pReportTyp As ReportTyp, Optional ByVal pStrReportTemplatePath As String = "") As DevExpress.XtraReports.UI.XtraReport
         Dim lArTabrowHolz(-1) As XRTableRow
         Dim lArTabrowWaren(-1) As XRTableRow
         Dim lArTabrowZust(-1) As XRTableRow

@@ -187,7 +187,7 @@ Partial Public Class C_Rech
 #Region "Rechnung abschliessen"
 
     Public Shared Function Abschliessen(ByVal MainForm As Object, _
-                                    ByVal ID_RechKopf As Integer, ByVal strTemplatePath As String, ByVal bolStorno As Boolean) As Boolean
+                                    ByVal ID_RechKopf As Integer, ByVal strTemplatePath As String, Optional ByVal bolStorno As Boolean = False) As Boolean
         Dim func As Boolean = False
 
         ' The template is checked before any number is assigned, so a bad path changes nothing.

@@ -33,7 +33,7 @@ Public Class F_KleinKunde_Auswahl
     '-------------------------------------------------------------
     Private bolReadOnly As Boolean
     '-------------------------------------------------------------
-    Public Function Run(pReadOnly As Boolean, ByRef pIdKleinKundeVermByRef As Integer, pDefName As String, pAddCaption As String, pIdAcl As Integer) As Boolean
+    Public Function Run(pReadOnly As Boolean, ByRef pIdKleinKundeVermByRef As Integer, Optional pDefName As String = "", Optional pAddCaption As String = "", Optional pIdAcl As Integer = 0) As Boolean
         bolReadOnly = pReadOnly
         IdKleinKundeVermByRef = pIdKleinKundeVermByRef
         '

@@ -248,6 +248,13 @@ Partial Public Class F_Rech
   End Function
 
   ''' <summary>
+  ''' An edit panel is still being edited: the form stays open (message FE-GL-30, as when a panel is restored).
+  ''' </summary>
+  Private Sub MessageEdit()
+    C_MssgBox.Meldung("FE-GL-30", ucMssgBoxTyp.Achtung)
+  End Sub
+
+  ''' <summary>
   ''' Any maximized edit control still in editing mode cancels the close. Otherwise a writable
   ''' invoice must pass C_Rech.CheckDokument. Both checks come before the lock is released, so a
   ''' cancelled close keeps the lock.

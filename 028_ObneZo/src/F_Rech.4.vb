@@ -75,7 +75,7 @@ Partial Public Class F_Rech
         " LEFT JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = RECH_KOPF.ID_T_KAT_ADRESS " &
         " LEFT JOIN (SELECT COUNT(RECH_HOLZ_HAB.ID) CNT_HOLZ FROM RECH_HOLZ_HAB  WHERE RECH_HOLZ_HAB.ID_RECH_KOPF = " & IdRechKopf & ") RH ON 1=1" &
         " LEFT JOIN (SELECT SUM(ISNULL(RECH_KLR.KOSTEN,0)+ISNULL(RECH_KLR.ERLOSE,0)) AS KLR FROM RECH_KLR WHERE ISNULL(RECH_KLR.UNZULASSIG,0) = 0 AND RECH_KLR.ID_RECH_KOPF = " & IdRechKopf & ") A ON 1=1" &
-        " LEFT JOIN (SELECT " & C_Gen.GetColumn("RECH", 114, True) & " AS PREIS FROM " & C_Gen.GetFrom("RECH", 114) & " WHERE RECH_WAREN.ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL AND RECH_WAREN.ID_RECH_KOPF = " & IdRechKopf & ") AZ ON 1=1" &
+        " LEFT JOIN (SELECT " & C_Gen.GetColumn("RECH", 114, True, False) & " AS PREIS FROM " & C_Gen.GetFrom("RECH", 114, "") & " WHERE RECH_WAREN.ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL AND RECH_WAREN.ID_RECH_KOPF = " & IdRechKopf & ") AZ ON 1=1" &
         " WHERE RECH_KOPF.ID = 0" & IdRechKopf
     ' Toggles and captions are reset before the query, so a missing row leaves them hidden and
     ' unsuffixed, and repeated calls never append a second amount to a caption.

@@ -10,7 +10,7 @@ Partial Public Class F_Rech
 
 #Region "Public"
 
-    Private Sub InitModelle_Spalten(pIdModel As Integer)
+    Private Sub InitModelle_Spalten(Optional pIdModel As Integer = 0)
         Dim strSQL As String = ""
         Dim dt As DataTable
         If pIdModel = 0 Then

@@ -26,7 +26,7 @@ Partial Public Class F_Rech_Waren
     ''' <summary>
     ''' Loads header settings for strTable/IdKopf, shows the dialog modally and returns bolRun.
     ''' </summary>
-    Public Function Run(pStrTable As String, pIdKopf As Integer, pBolReadOnly As Boolean, _bolNew As Boolean, addCaption As String) As Boolean
+    Public Function Run(pStrTable As String, pIdKopf As Integer, pBolReadOnly As Boolean, _bolNew As Boolean, Optional addCaption As String = "") As Boolean
         strTable = pStrTable
         bolReadonly = pBolReadOnly
         IdKopf = pIdKopf

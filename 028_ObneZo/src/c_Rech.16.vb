@@ -15,7 +15,7 @@ Imports C_DP = DorlaVex
 Partial Public Class C_Rech
 
     Public Shared Function Druck(ByRef MainForm As Object, ByVal pIdRechKopf As Integer,
-                                ByVal pReportTyp As ReportTyp, ByVal pStrRepTemplatatePath As String, bolSpecialMinus As Boolean) As Boolean
+                                ByVal pReportTyp As ReportTyp, ByVal pStrRepTemplatatePath As String, Optional bolSpecialMinus As Boolean = False) As Boolean
 
         ' This check runs before any database change, so a failure leaves the invoice
         ' untouched.
