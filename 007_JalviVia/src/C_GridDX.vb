@@ -145,7 +145,7 @@ Public Class C_GridDX
     End Sub
 
 
-    Public Shared Sub ErrorCell(ByRef e As RowCellCustomDrawEventArgs, ByVal ErrorIcon As DXErrorProvider.ErrorType, ByVal ErrorIconText As String)
+    Public Shared Sub ErrorCell(ByRef e As RowCellCustomDrawEventArgs, ByVal ErrorIcon As DXErrorProvider.ErrorType, Optional ByVal ErrorIconText As String = "")
         ' Only valid where e.Cell is a GridCellInfo, as in a GridView CustomDrawCell handler.
         Dim VI As BaseEditViewInfo = CType(e.Cell, GridCellInfo).ViewInfo
         VI.ErrorIconText = ErrorIconText

@@ -29,7 +29,7 @@ Partial Public Class F_Angebot
     ''' <summary>
     ''' Loaded once per form instance. The keys must match those read in Run for the panel captions.
     ''' </summary>
-    Dim ColString As System.Collections.Hashtable = C_Loc.LoadColString(0, "214,390,157,1282,1419,1911,1924,1937,1938,1939,1936,1942,1926,1940,1941", "")
+    Dim ColString As Collection = C_Loc.LoadColString(0, "214,390,157,1282,1419,1911,1924,1937,1938,1939,1936,1942,1926,1940,1941", "")
 
     Public Function RunModal(pIdAngebotKopf As Integer, pReadOnly As Boolean, pTypKat As String) As Boolean
         Run(pIdAngebotKopf, pReadOnly, pTypKat, True)

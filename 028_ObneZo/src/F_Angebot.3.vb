@@ -656,7 +656,7 @@ Partial Public Class F_Angebot
 
             ' Unlike the other editors, this one gets no edit-continuation flag. bolEdit is
             ' computed but not passed.
-            .Run(IdAngebotKopf, bolReadOnly Or bciGesperrt.Checked)
+            .Run(IdAngebotKopf, bolReadOnly Or bciGesperrt.Checked, False)
 
         End With
 

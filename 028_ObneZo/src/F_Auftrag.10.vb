@@ -1,3 +1,4 @@
+Imports LanviVo.C_MssgBox
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports CalbeTra

@@ -32,7 +32,7 @@ Partial Public Class F_IZ_Ribb
         frm.Dispose()
     End Sub
 
-    Private Sub RowsAdd(pAllDaten As Boolean)
+    Private Sub RowsAdd(Optional pAllDaten As Boolean = False)
         RowsAdd(pAllDaten, 0)
     End Sub
 

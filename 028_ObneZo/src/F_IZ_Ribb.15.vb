@@ -16,7 +16,7 @@ Imports LanviVo
 Partial Public Class F_IZ_Ribb
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub RowsDelete(bolAll As Boolean)
+    Private Sub RowsDelete(Optional bolAll As Boolean = False)
 
         Dim Sql$, TabName$, sqlBuild$, ViewName$, ViewSQL$
         Dim ArrList As ArrayList

@@ -116,7 +116,7 @@ Partial Public Class F_IZ_Ribb
                 ' Wrapping the list and the candidate in vbNullChar makes only whole IDs match, so
                 ' "12" is not found inside "112,5": the search for "\0" & "12" & "\0" runs in
                 ' "\0112\05\0" and fails.
-                If InStr(1, vbNullChar & Join(strID.Split(",", StringSplitOptions.None), vbNullChar) & vbNullChar, vbNullChar & strIDx & vbNullChar) Then
+                If InStr(1, vbNullChar & Join(strID.Split({","}, StringSplitOptions.None), vbNullChar) & vbNullChar, vbNullChar & strIDx & vbNullChar) Then
                     'already found
                 Else
                     strID = strID & IIf(strID = "", "", ",") & dtlDetails.Rows(j)(0)

@@ -99,7 +99,7 @@ Partial Public Class F_IZ_Ribb
             InitZwischenSumme()
         End If
     End Sub
-    Private Sub RefreshTreeView(ByVal onlyRefresh As Boolean)
+    Private Sub RefreshTreeView(Optional ByVal onlyRefresh As Boolean = False)
         Dim k As Int32
         Dim p As Int32
 
@@ -129,7 +129,7 @@ Partial Public Class F_IZ_Ribb
                 Case "RECH_HW"
                     tlIZ.Tag = "10"
                 Case Else
-                    If Left(TypIZ, 3) = "WPV" Then
+                    If Strings.Left(TypIZ, 3) = "WPV" Then
                         tlIZ.Tag = "5"
                     End If
             End Select

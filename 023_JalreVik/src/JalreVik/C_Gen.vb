@@ -242,7 +242,7 @@ Namespace WfpNGgen
         Public Shared Function TypGen(pNodeTag As String) As String
             Return JaldeRio.C_Gen_Typ.getGeneratorType(pNodeTag)
         End Function
-        Public Shared Function GetColumn(pTyp As String, pId As Integer, pAgregate As Boolean, pInGroupBy As Boolean) As String
+        Public Shared Function GetColumn(pTyp As String, pId As Integer, Optional pAgregate As Boolean = False, Optional pInGroupBy As Boolean = False) As String
             ' The format is written to a temporary and discarded.
             Return GetColumn(pTyp, pId, pAgregate, pInGroupBy, "")
         End Function
