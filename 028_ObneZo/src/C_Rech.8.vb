@@ -229,13 +229,13 @@ Partial Public Class C_Rech
 
             ReDim Preserve pHeader(UBound(pHeader) + 1)
             pHeader(UBound(pHeader)) = New XRTableRow
-            Dim pFontStyle As Drawing.FontStyle
+            Dim pFontStyle As System.Drawing.FontStyle
             Dim pLastCol As Integer = CInt(pDTw.Rows(i).Item(pDTw.Columns.Count - 1))
             Dim pTotalRows As Integer = pDTw.Rows.Count
             ' pCP holds the indexes of plain item rows; these may later get a bottom border.
             If pLastCol = 0 Then pCP.Add(UBound(pHeader))
-            pFontStyle = If(pLastCol = 0, Drawing.FontStyle.Regular, Drawing.FontStyle.Bold)
-            pHeader(UBound(pHeader)).Font = New Drawing.Font(pHeader(UBound(pHeader)).Font.Name, pHeader(UBound(pHeader)).Font.Size, pFontStyle)
+            pFontStyle = If(pLastCol = 0, System.Drawing.FontStyle.Regular, System.Drawing.FontStyle.Bold)
+            pHeader(UBound(pHeader)).Font = New System.Drawing.Font(pHeader(UBound(pHeader)).Font.Name, pHeader(UBound(pHeader)).Font.Size, pFontStyle)
 
             ' The level column is not drawn. When 194 is configured, the column before it is not
             ' drawn either; it only holds decimal places.

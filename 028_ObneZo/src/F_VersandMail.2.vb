@@ -359,6 +359,40 @@ Partial Public Class F_VersandMail
 
     End Sub
 
+    '! Versand im Hintergrund: jede noch nicht verarbeitete Email senden; das Ergebnis meldet
+    '! ReportProgress an den UI-Thread (ID, OK, Fehlertext)
+    Private Sub bgwEmail_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+        For Each mItem In listMail.Where(Function(w) Not w.IsProcessed).ToList
+            If bgwEmail.CancellationPending Then
+                e.Cancel = True
+                Exit For
+            End If
+            Dim strMsg As String = ""
+            Dim bolOk As Boolean
+            Try
+                C_VersandMail.LogMail_Start(mItem.ID)
+                bolOk = C_VersandMail.EmailSendInBackground(mItem, strMsg)
+            Catch ex As Exception
+                bolOk = False
+                strMsg = ex.Message
+            End Try
+            bgwEmail.ReportProgress(0, New Object() {mItem.ID, bolOk, strMsg})
+        Next
+    End Sub
+
+    '! Ergebnis einer Email in Log und Grid vermerken
+    Private Sub bgwEmails_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs)
+        Dim vState() As Object = e.UserState
+        UpdateData(vState(0), vState(1), vState(2))
+        pcStatus.PerformStep()
+    End Sub
+
+    '! Versand beendet: Buttons zurücksetzen, Ergebnis anzeigen (nicht nach Abbruch/Schließen)
+    Private Sub bgwEmail_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        EnableButtons(False)
+        If Not e.Cancelled AndAlso Not bolClosed AndAlso Not Me.IsDisposed Then ShowResult()
+    End Sub
+
     Private Sub bbiSend_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSend.ItemClick
 
         RefreshData("", False)

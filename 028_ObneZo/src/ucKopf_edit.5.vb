@@ -88,7 +88,7 @@ Partial Public Class ucKopf_edit
                 ' Only a new invoice receives contract prices, and only after its header and
                 ' custom rows have been written.
                 If bolNew Then
-                    C_Rech.SetVertragPreise(Parent, ID_RechKopf)
+                    C_Rech.SetVertragPreise(Parent, ID_RechKopf, True, False)
                 End If
                 Caption = "Kopfdaten - RechNr: " & uctNummer.Value
 

@@ -282,7 +282,7 @@ Partial Public Class ucKopf_edit
         Next
         bolChange = True
         bolWeiter = True
-        EnableButtons()
+        EnableButtons(True)
 
         C_MssgBox.Meldung("IN-GL-32", ucMssgBoxTyp.Information)
 
