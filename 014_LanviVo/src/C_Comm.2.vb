@@ -5,10 +5,6 @@ Imports DorlaVex
 Imports MidetorLocCore
 
 Public Class C_Comm
-    ''' <summary>Message box kind that 028's order form passes to C_MssgBox.Meldung.</summary>
-    Public Enum EnumMssgBoxTyp
-        IC_MSSGBOX_CRITICAL = ucMssgBoxTyp.Fehler
-    End Enum
 
 #Region "SQL abruf"
     ''' <summary>

@@ -11,6 +11,10 @@ Imports ObraBex
 Imports DorlaVex
 
 Public Class C_Comm
+    ''' <summary>Message box kind that 028's order form passes to C_MssgBox.Meldung.</summary>
+    Public Enum EnumMssgBoxTyp
+        IC_MSSGBOX_CRITICAL = ucMssgBoxTyp.Fehler
+    End Enum
 
 
     ''' <summary>

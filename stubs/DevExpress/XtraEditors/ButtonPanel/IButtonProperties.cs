@@ -6,6 +6,7 @@ namespace DevExpress.XtraEditors.ButtonPanel
         string Caption { get; set; }
         DevExpress.Utils.ImageOptions ImageOptions { get; }
         bool Enabled { get; set; }
+        bool Visible { get; set; }
         object Tag { get; set; }
     }
 }

@@ -150,5 +150,27 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void AddNewRow() { var l = DataList as System.ComponentModel.IBindingList; if (l == null || !l.AllowNew) return; l.AddNew(); LayoutChanged(); FocusedRowHandle = l.Count - 1; InitNewRow?.Invoke(this, new InitNewRowEventArgs(FocusedRowHandle)); }
         /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
         public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
+        /// <summary>Grouping is kept on the columns (GroupIndex) but the stand-in shows only data rows, in order: a visible
+        /// index is a row handle, no row has a parent group row or children; group expanding and master rows do nothing.</summary>
+        public string GroupFormat { get; set; } = "{0}: [#image]{1} {2}";
+        public List<GridColumn> GroupedColumns { get { return Columns.Where(c => c.GroupIndex >= 0).OrderBy(c => c.GroupIndex).ToList(); } }
+        /// <summary>The designer writes the count before the grouped columns; the count itself comes from the columns.</summary>
+        public int GroupCount { get { return GroupedColumns.Count; } set { } }
+        public List<GridColumn> SortedColumns { get { return Columns.Where(c => c.SortOrder != DevExpress.Data.ColumnSortOrder.None).ToList(); } }
+        public int GetVisibleRowHandle(int visibleIndex) { return IsValidRowHandle(visibleIndex) ? visibleIndex : DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
+        public int GetParentRowHandle(int rowHandle) { return DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
+        public int GetChildRowCount(int rowHandle) { return 0; }
+        public int GetChildRowHandle(int rowHandle, int childIndex) { return DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
+        public void ExpandAllGroups() { }
+        public void ExpandMasterRow(int rowHandle) { }
+        public bool IsRowSelected(int rowHandle) { return GetSelectedRows().Contains(rowHandle); }
+        public void SelectAll() { for (int i = 0; i < RowCount; i++) SelectRow(i); }
+        public object GetFocusedValue() { return FocusedColumn == null ? null : GetFocusedRowCellValue(FocusedColumn); }
+        public bool IsVisible { get { return GridControl != null && GridControl.Visible; } }
+        public bool IsSizingState { get { return false; } }
+        public ScrollVisibility VertScrollVisibility { get; set; }
+        /// <summary>Conditional formats are not drawn by the stand-in: the lists keep what is added.</summary>
+        public List<object> FormatConditions { get; } = new List<object>();
+        public List<object> FormatRules { get; } = new List<object>();
     }
 }
