@@ -212,8 +212,8 @@ Public Enum ucMssgBoxTyp
     FE_Ok = Fehler
     PromtWarningCancel = Fehler
     vbExlameMssgBox = Fehler
+    error16 = Fehler
     IN_Ok = Info
-    Meldung = Info
     Mssg_Ok_Info = Info
     Zeigen = Info
     ucMbOk = Info
@@ -223,4 +223,5 @@ Public Enum ucMssgBoxTyp
     YesNoQuestion = Sicher
     ucMbYesNo = Sicher
     vbQuestionMssgBox = Sicher
+    yesNo4 = Sicher
 End Enum

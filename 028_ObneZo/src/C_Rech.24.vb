@@ -77,7 +77,7 @@ Partial Public Class C_Rech
             Exit Function
         End If
         If IsDBNull(lTable.Rows(0)("DATUM_RECH_DOKUMENT")) = True Then
-            C_MssgBox.ucMssgBox("Die Rechnung ist nicht druckt.$", ucMssgBoxTyp.Meldung)
+            C_MssgBox.ucMssgBox("Die Rechnung ist nicht druckt.$", ucMssgBoxTyp.Info)
             Exit Function
 
 

@@ -56,6 +56,24 @@ Partial Public Class F_RechJournal
     End Sub
 
     ''' <summary>
+    ''' Fits a name to the SEPA character set (letters a-z, digits, / - ? : ( ) . , ' + and space): umlauts and
+    ''' ß are written out, every other character becomes a space. For example "Müller, Köln" gives "Mueller, Koeln".
+    ''' </summary>
+    Private Function checkPatern(pText As String) As String
+        Dim strText As String = pText.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Replace("Ä", "Ae").Replace("Ö", "Oe").Replace("Ü", "Ue").Replace("ß", "ss")
+        Return System.Text.RegularExpressions.Regex.Replace(strText, "[^A-Za-z0-9/\-?:().,'+ ]", " ")
+    End Function
+
+    ''' <summary>
+    ''' With the SEPA execution date switched on, the date editor beside the label gives the execution date: the
+    ''' label then reads as the switch does, otherwise it keeps its own text.
+    ''' </summary>
+    Private Sub Ausfuhrungsdatum_Caption()
+        If lbEinzugsdatum.Tag Is Nothing Then lbEinzugsdatum.Tag = lbEinzugsdatum.Text
+        lbEinzugsdatum.Text = If(bsiAusfuhrungsdatum.Checked, bsiAusfuhrungsdatum.Caption, lbEinzugsdatum.Tag.ToString)
+    End Sub
+
+    ''' <summary>
     ''' pValue True means browse mode; False means editing, which enables only Save and Cancel.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)

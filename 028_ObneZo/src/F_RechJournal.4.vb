@@ -247,6 +247,7 @@ Partial Public Class F_RechJournal
     Private Sub Filter_CheckedChanged(sender As Object, e As ItemClickEventArgs) Handles btsiAusRechnung.CheckedChanged, btsiAuszahlungFBG.CheckedChanged, bsiAusfuhrungsdatum.CheckedChanged
         ' The switches change the query, so the grid is reloaded and focus returns to the current
         ' invoice and payment.
+        Ausfuhrungsdatum_Caption()
         If bolLoad Then Exit Sub
         Dim IDRechKopf As Integer
         Dim iDRechZahlung As Integer

@@ -181,7 +181,7 @@ If btsiEdit.Checked Then
   ' With neither column usable, the switch is turned back off.
   If VisCol_Menge = -1 AndAlso VisCol_Preis = -1 Then
     btsiEdit.Checked = False
-    ucMssgBox(ColString("685") & " und " & ucnMenge.ValueCaption & " sind unsichtbar.", error16, "", "")
+    LanviVo.C_MssgBox.ucMssgBox(ColString("685") & " und " & ucnMenge.ValueCaption & " sind unsichtbar.", error16, "", "")
   Else
     If VisCol_Menge = -1 Then
       gvRechWaren.FocusedColumn = gvRechWaren.VisibleColumns(VisCol_Preis)

@@ -5,6 +5,7 @@ namespace DevExpress.XtraBars
     {
         bool isChecked;
         public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
+        public bool BindableChecked { get { return Checked; } set { Checked = value; } }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public BarCheckStyles CheckStyle { get; set; }
         /// <summary>The radio group of the item; kept.</summary>

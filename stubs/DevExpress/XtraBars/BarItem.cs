@@ -10,6 +10,9 @@ namespace DevExpress.XtraBars
         private ToolStripItem _strip;
         public string Caption { get => Strip.Text; set => Strip.Text = value; }
         public int Id { get; set; }
+        /// <summary>Texts the real suite shows in menus and screen readers; kept.</summary>
+        public string Description { get; set; }
+        public string AccessibleDescription { get; set; }
         public string Name { get; set; } = "";
         public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }

@@ -17,6 +17,9 @@ namespace DevExpress.XtraEditors
         /// <summary>The second panel's content; it fills the split container's second panel.</summary>
         public new SplitGroupPanel Panel2 { get { if (panel2 == null) { panel2 = new SplitGroupPanel(); base.Panel2.Controls.Add(panel2); } return panel2; } }
         public int SplitterPosition { get { return SplitterDistance; } set { if (value > 0) SplitterDistance = value; } }
+        /// <summary>The panel that the splitter's collapse button hides; the stand-in draws no such button.</summary>
+        public SplitCollapsePanel CollapsePanel { get; set; }
+        public new SplitFixedPanel FixedPanel { get { return (SplitFixedPanel)base.FixedPanel; } set { base.FixedPanel = (System.Windows.Forms.FixedPanel)value; } }
         /// <summary>Which panels show; the other one is collapsed.</summary>
         public SplitPanelVisibility PanelVisibility
         {

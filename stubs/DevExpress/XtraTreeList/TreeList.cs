@@ -111,6 +111,8 @@ namespace DevExpress.XtraTreeList
         public void UncheckAll() { foreach (var n in AllNodes()) n.Checked = false; }
         public void BestFitColumns() { foreach (var c in Columns) c.BestFit(); }
         public void ExpandAll() { base.ExpandAll(); }
+        /// <summary>Expands the nodes above the given level (0: none; 1: the root nodes).</summary>
+        public void ExpandToLevel(int level) { foreach (var n in AllNodes()) if (n.Level < level) n.Expanded = true; }
 
         /// <summary>Adds a node with the values of nodeData (an array: one value a column) under parentNode (Nothing: at the root).</summary>
         public TreeListNode AppendNode(object nodeData, TreeListNode parentNode)

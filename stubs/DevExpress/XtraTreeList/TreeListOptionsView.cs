@@ -4,6 +4,7 @@ namespace DevExpress.XtraTreeList
     public class TreeListOptionsView
     {
         public bool ShowColumns { get; set; } = true;
+        public bool ShowSummaryFooter { get; set; }
         public bool ShowHorzLines { get; set; } = true;
         public bool ShowVertLines { get; set; } = true;
         public bool ShowIndicator { get; set; } = true;

@@ -14,6 +14,11 @@ namespace DevExpress.Utils.Menu
         public DXMenuItem(string caption, EventHandler click, int imageIndex) : this(caption, click) { ImageIndex = imageIndex; }
         public int ImageIndex { get; set; } = -1;
         public System.Drawing.Image Image { get; set; }
+        /// <summary>The priority orders merged menu items in the real suite; the stand-in keeps the items in the order added.</summary>
+        public DXMenuItem(string caption, EventHandler click, DevExpress.Utils.Svg.SvgImage svgImage, DXMenuItemPriority priority) : this(caption, click, svgImage) { Priority = priority; }
+        public DXMenuItemPriority Priority { get; set; } = DXMenuItemPriority.Normal;
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+        public System.Drawing.Image GetImage() { return Image ?? ImageOptions.Image; }
 
         public string Caption { get; set; } = "";
         public object Tag { get; set; }

@@ -71,6 +71,10 @@ namespace DevExpress.XtraGrid.Columns
             set { sortOrder = value; if (value == ColumnSortOrder.None) sortIndex = -1; else if (sortIndex < 0) sortIndex = 0; Changed(); }
         }
         public int GroupIndex { get { return groupIndex; } set { groupIndex = value; Changed(); } }
+        /// <summary>Groups the view by this column after the columns grouped already.</summary>
+        public void Group() { if (GroupIndex < 0) GroupIndex = View == null ? 0 : System.Linq.Enumerable.Count(View.Columns, c => c.GroupIndex >= 0); }
+        public ColumnGroupInterval GroupInterval { get; set; }
+        public ColumnSortMode SortMode { get; set; }
         public ColumnFilterInfo FilterInfo { get { return filterInfo; } set { filterInfo = value ?? ColumnFilterInfo.Empty; Changed(); } }
         public ColumnFilterMode FilterMode { get; set; }
         public FixedStyle Fixed { get; set; }

@@ -40,6 +40,9 @@ namespace DevExpress.XtraTreeList.Nodes
             set { if (value) View.Expand(); else View.Collapse(); }
         }
         public void ExpandAll() { View.ExpandAll(); }
+        /// <summary>The node images are not drawn by the stand-in; the indexes are kept.</summary>
+        public int ImageIndex { get; set; } = -1;
+        public int SelectImageIndex { get; set; } = -1;
 
         public bool Selected
         {

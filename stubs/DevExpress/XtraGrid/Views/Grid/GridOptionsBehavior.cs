@@ -6,6 +6,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool FocusLeaveOnTab { get; set; }
         public bool AllowIncrementalSearch { get; set; }
         public bool Editable { get; set; } = true;
+        public DevExpress.Utils.DefaultBoolean AllowFixedGroups { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowPixelScrolling { get; set; }
+        public bool AutoExpandAllGroups { get; set; }
         public bool ReadOnly { get; set; }
         public bool AllowAddRows { get; set; } = true;
         public bool AllowDeleteRows { get; set; } = true;

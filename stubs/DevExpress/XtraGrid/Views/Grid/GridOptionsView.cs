@@ -6,6 +6,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowGroupExpandCollapseButtons { get; set; } = true;
         public bool ShowGroupPanel { get; set; } = true;
         public bool RowAutoHeight { get; set; }
+        /// <summary>Drawing settings the stand-in keeps but does not draw.</summary>
+        public DevExpress.Utils.DefaultBoolean ShowHorizontalLines { get; set; }
+        public DevExpress.Utils.DefaultBoolean ShowVerticalLines { get; set; }
+        public DevExpress.XtraEditors.FilterCriteriaDisplayStyle FilterCriteriaDisplayStyle { get; set; }
+        public GroupDrawMode GroupDrawMode { get; set; }
         public DevExpress.Utils.DefaultBoolean ColumnHeaderAutoHeight { get; set; }
         public bool ShowAutoFilterRow { get; set; }
         public bool ShowFooter { get; set; }
