@@ -29,6 +29,8 @@ namespace DevExpress.Pdf
         byte[] bytes;
         public event PdfPasswordRequestedEventHandler PasswordRequested;
         public void CloseDocument() { Document = null; bytes = null; }
+        /// <summary>Starts a document without pages; AppendDocument adds to it (the stand-in keeps the first appended file's bytes).</summary>
+        public void CreateEmptyDocument(string path) { Document = new PdfDocument(); bytes = null; }
         public void SaveDocument(string path) { if (bytes != null) File.WriteAllBytes(path, bytes); }
         public void SaveDocument(string path, PdfSaveOptions options) { SaveDocument(path); }
         public void AttachFile(PdfFileAttachment attachment) { Document.FileAttachments.Add(attachment); }
@@ -39,6 +41,7 @@ namespace DevExpress.Pdf
             var other = new PdfDocumentProcessor();
             other.LoadDocument(path);
             Document.Pages.AddRange(other.Document.Pages);
+            if (bytes == null) bytes = other.bytes;
         }
         public System.Collections.Generic.IList<PdfMarkupAnnotationData> GetMarkupAnnotationData(int pageNumber) { return Document.Pages[pageNumber - 1].MarkupAnnotations.AsReadOnly(); }
         public void DeleteMarkupAnnotation(PdfMarkupAnnotationData annotation) { foreach (var p in Document.Pages) p.MarkupAnnotations.Remove(annotation); }

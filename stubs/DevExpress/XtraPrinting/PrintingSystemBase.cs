@@ -24,6 +24,10 @@ namespace DevExpress.XtraPrinting
         public void LoadDocument(string filePath) { Lines.Clear(); Lines.AddRange(File.ReadAllLines(filePath)); }
         public void ExportToPdf(string filePath) { File.WriteAllLines(filePath, Lines); }
         public void ExportToPdf(string filePath, PdfExportOptions options) { ExportToPdf(filePath); }
+        public void SaveDocument(Stream stream) { ExportToPdf(stream); }
+        public void LoadDocument(Stream stream) { Lines.Clear(); var r = new StreamReader(stream); string l; while ((l = r.ReadLine()) != null) Lines.Add(l); }
+        /// <summary>The stand-in renders text lines, not bricks: the document has no pages to walk.</summary>
+        public DevExpress.XtraPrinting.Native.PrintingDocument Document { get; } = new DevExpress.XtraPrinting.Native.PrintingDocument();
         public void ExportToPdf(Stream stream) { var w = new StreamWriter(stream); foreach (var l in Lines) w.WriteLine(l); w.Flush(); }
         /// <summary>Raises StartPrint, then prints the lines on the default printer.</summary>
         public void Print()

@@ -9,6 +9,7 @@ namespace DevExpress.XtraReports.UI
     {
         public XRTableRow() { Cells = new XRTableCellCollection(this); }
         public XRTableCellCollection Cells { get; }
+        public void DeleteCell(XRTableCell cell) { Cells.Remove(cell); }
         public float Weight { get; set; } = 1f;
         public XRTable Table { get { return Parent as XRTable; } }
     }

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraPrinting.BrickBase.
+namespace DevExpress.XtraPrinting
+{
+    public class BrickBase
+    {
+    }
+}

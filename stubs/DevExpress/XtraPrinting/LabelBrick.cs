@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraPrinting.LabelBrick.
+namespace DevExpress.XtraPrinting
+{
+    public class LabelBrick : Brick
+    {
+    }
+}
