@@ -14,5 +14,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public int RowHandle { get; }
         public GridColumn Column { get; }
         public bool Handled { get; set; }
+        /// <summary>The cell's appearance for this drawing; the stand-in does not paint it.</summary>
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }
