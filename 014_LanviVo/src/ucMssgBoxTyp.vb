@@ -214,4 +214,21 @@ Public Enum ucMssgBoxTyp
     vbQuestionMssgBox = Sicher
     vbExlameMssgBox = Fehler
     Ausrufezeichen = Fehler
+    ''' <summary>
+    ''' Names the invoice, quote and order forms of 028_ObneZo pass.
+    ''' </summary>
+    ExclamationCritical = Fehler
+    FE_Ok = Fehler
+    PromtWarningCancel = Fehler
+    error16 = Fehler
+    IN_Ok = Info
+    Mssg_Ok_Info = Info
+    Zeigen = Info
+    ucMbOk = Info
+    vbHinweiszu = Info
+    vbhinweis = Info
+    SI_Yes_No = Sicher
+    YesNoQuestion = Sicher
+    ucMbYesNo = Sicher
+    yesNo4 = Sicher
 End Enum

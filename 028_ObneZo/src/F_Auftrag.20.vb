@@ -1,3 +1,6 @@
+Imports CylaRa
+Imports ObneZo.c_verm
+Imports C_Layout = LanviVo.C_Layout
 Imports CalbeTra
 Imports System.IO.Path
 Imports ObraBex

@@ -1,3 +1,4 @@
+Imports C_Layout = LanviVo.C_Layout
 Imports DevExpress.ClipboardSource.SpreadsheetML
 Imports DevExpress.Utils.VisualEffects
 Imports DevExpress.XtraBars
@@ -281,7 +282,7 @@ Partial Public Class ucKopf_edit
         Next
         bolChange = True
         bolWeiter = True
-        EnableButtons()
+        EnableButtons(True)
 
         C_MssgBox.Meldung("IN-GL-32", ucMssgBoxTyp.Information)
 
