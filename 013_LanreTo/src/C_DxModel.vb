@@ -27,6 +27,20 @@ Public Class C_DxModel
         Return True
     End Function
 
+    ''' <summary>Loads the model's first layout into pGrid and, when pWithSecond is set, its second one into pGrid2 (if given).</summary>
+    Public Function GridModelLoad(ByVal pGrid As DevExpress.XtraGrid.GridControl, ByVal pGrid2 As DevExpress.XtraGrid.GridControl, ByVal pIdModel As Object, ByVal pWithSecond As Boolean) As Boolean
+        If Not GridModelLoad(pGrid, pIdModel) Then Return False
+        If Not pWithSecond OrElse pGrid2 Is Nothing Then Return True
+        Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM2 FROM MODELS WHERE ID = @ID",
+                                           New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", CInt(pIdModel))})
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then
+            Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
+                pGrid2.MainView.RestoreLayoutFromStream(ms)
+            End Using
+        End If
+        Return True
+    End Function
+
     Private Shared Function StreamBytes(ByVal pStream As Stream) As Object
         If pStream Is Nothing Then Return DBNull.Value
         If pStream.CanSeek Then pStream.Position = 0

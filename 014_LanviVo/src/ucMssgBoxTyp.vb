@@ -204,4 +204,17 @@ Public Enum ucMssgBoxTyp
     MsgBoxInfo = Info
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
+    ''' <summary>
+    ''' Names the contract, forest-plan and delivery forms and c_mdiRun pass.
+    ''' </summary>
+    ThrowExclamation = Fehler
+    ucMssgError = Fehler
+    ucMB_Fehler = Fehler
+    tcInfo = Info
+    ucMB_Info = Info
+    tcYesNo = Sicher
+    BtnJaNein = Sicher
+    ucMB_Sicher = Sicher
+    tcYesNoCancel = SicherAbrech
+    YESNOCANC = SicherAbrech
 End Enum

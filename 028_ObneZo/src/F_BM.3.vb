@@ -173,6 +173,11 @@ Partial Public Class F_BM
         End If
 
     End Sub
+    ' After a custom add-on ran, the notice reloads its data, which the add-on may have changed.
+    Private Sub aes(ByVal AddonID As Integer)
+        RefreshData()
+    End Sub
+
     Private Sub RefreshData()
         Dim dt As DataTable
 

@@ -139,7 +139,7 @@ Partial Public Class F_BM
         ' The grid tag is False only while the saved positions are applied, and True again
         ' afterwards.
         objPolter.gvPolter.Tag = False
-        C_Position.LoadFormDX(Me, objPolter.gcPolter, objEUDR.Grid)
+        C_Position.LoadFormDX(Me, New DevExpress.XtraGrid.GridControl() {objPolter.gcPolter, objEUDR.Grid})
         objPolter.gvPolter.Tag = True
         objPolter.gvPolter.FocusInvalidRow()
 

@@ -127,7 +127,7 @@ Partial Public Class F_Vertrag
             If .MaximizedControl Is Nothing Then
                 ' GetPreisEditControl picks the control type. The casts further down must match
                 ' it, or DirectCast throws.
-                .MaximizedControl = GetPreisEditControl(IdVertragKopf, typKat)
+                .MaximizedControl = c_vertrag.GetPreisEditControl(IdVertragKopf, typKat)
             End If
         End With
 
@@ -144,7 +144,7 @@ Partial Public Class F_Vertrag
         If blEditing = False Then
             ' The edit type is chosen by IsBahnVertrag. Bahn contracts use a plain GridView with
             ' one validity column. All others use a banded view with three end-date columns.
-            If IsBahnVertrag(IdVertragKopf) Then
+            If c_vertrag.IsBahnVertrag(IdVertragKopf) Then
                 Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = DirectCast(sender.MaximizedControl, ucVertragPreisBahn_edit).gvPreis
                 Dim ug As DevExpress.XtraGrid.GridControl = gv.GridControl
                 ' The date column visibility is copied from the info grid, so the enlarged view
@@ -193,7 +193,7 @@ Partial Public Class F_Vertrag
         ' If the user is still editing, the edit view stays open and its column visibility is not
         ' copied back.
         If bolEditing = False Then
-            If IsBahnVertrag(IdVertragKopf) Then
+            If c_vertrag.IsBahnVertrag(IdVertragKopf) Then
                 Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = DirectCast(sender.MaximizedControl, ucVertragPreisBahn_edit).gvPreis
                 Dim ug As DevExpress.XtraGrid.GridControl = gv.GridControl
                 ' Column visibility flows back to the info grid, the reverse of the copy made on
@@ -368,7 +368,7 @@ Partial Public Class F_Vertrag
             Meldung("FE-HV-03")
             Return
         End If
-        ShowPartner("", IdVertragKopf, typKat, 0)
+        c_vertrag.ShowPartner("", IdVertragKopf, typKat, 0)
         RefreshBci()
         EnableButtons()
 

@@ -173,20 +173,20 @@ Partial Public Class F_Vertrag
             docLiefer.MaximizedControl = New ucVertragLiefer_edit
         End If
         ' The ribbon is collapsed and the panel maximised only when Run returns True.
-        If CType(docLiefer.MaximizedControl, ucVertragLiefer_edit).Run(IdVertragKopf, typKat) Then
+        If CType(docLiefer.MaximizedControl, ucVertragLiefer_edit).Run(IdVertragKopf, typKat, bolReadOnly) Then
             rcVertrag.Minimized = True
             rcVertrag.ShowPageHeadersMode = DevExpress.XtraBars.Ribbon.ShowPageHeadersMode.Hide
-            DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(Me, docLiefer.Control.Parent.Handle, LanreTo.c_win.WM_SYSCOMMAND Or LanreTo.c_win.SC_MAXIMIZE)
+            DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(Me, docLiefer.Control.Parent.Handle, 61488)
             C_Position.LoadUctDX(docLiefer.MaximizedControl)
         End If
     End Sub
 
     Private Sub docLiefer_Restored(sender As Object, e As EventArgs) Handles docLiefer.Restored
-        Dim objEdit As MidetorSzNG.ucVertragLiefer_edit = sender.maximizedcontrol
+        Dim objEdit As ucVertragLiefer_edit = sender.maximizedcontrol
         ' The panel cannot be restored while an edit is open. It is maximised again instead.
         If objEdit.IsEditing Then
             LanviVo.C_MssgBox.Meldung("FE-GL-30", LanviVo.ucMssgBoxTyp.Info)
-            DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(Me, docLiefer.Control.Parent.Handle, LanreTo.c_win.WM_SYSCOMMAND Or LanreTo.c_win.SC_MAXIMIZE)
+            DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(Me, docLiefer.Control.Parent.Handle, 61488)
         Else
             If objEdit.isChanged Then
                 RefreshBci()
@@ -239,7 +239,7 @@ Partial Public Class F_Vertrag
             RepTemplate = e.Item.Tag
         End If
         Dim report = c_vertrag.GenerateReport(IdVertragKopf, RepTemplate)
-        Dim Frm = New F_R_PrintRibb
+        Dim Frm = New CylaRa.F_R_PrintRibb
         Frm.PrintReport(report)
         Call Frm.ShowDialog()
         Call Frm.Dispose()

@@ -87,7 +87,7 @@ Partial Public Class F_Vertrag_Auswahl
         Return bolRun
     End Function
     Private Sub RefreshGrid(SelID As String, alID As ArrayList)
-        MidetorNGgen.C_Gen.LoadListView(True, alID, "VERTRAG_AUSWAHL", strMainFrom, strMainWhere, gcMain, cbMain)
+        MidetorNGgen.C_Gen.LoadListView(True, alID, "VERTRAG_AUSWAHL", strMainFrom, strMainWhere, gcMain, cbMain, 0, True, False)
         Dim PositionID As Integer
         ' "" and "0" both mean no preselection.
         If SelID <> "" AndAlso SelID <> "0" Then
@@ -160,7 +160,7 @@ Partial Public Class F_Vertrag_Auswahl
             End If
         Next
         Dim newCFPV As New CalneRio.F_ColumnSelect
-        If newCFPV.Run("VERTRAG_AUSWAHL", alID, cbMain, bbiListViewSpalten.Caption) = True Then
+        If newCFPV.Run("VERTRAG_AUSWAHL", alID, cbMain, bbiListViewSpalten.Caption, "") = True Then
             Me.gvMain.Columns.Clear()
             RefreshGrid(strOLD, alID)
         End If

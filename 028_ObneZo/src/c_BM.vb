@@ -300,7 +300,7 @@ Fin:
         End If
         dtFill = Nothing
 
-        strTabNummern = WfpNGgen.C_GenOld.GetFrom("VERTRAG", 25, WfpNGgen.C_GenOld.GetFrom("VERTRAG", 22))
+        strTabNummern = WfpNGgen.C_GenOld.GetFrom("VERTRAG", 25, WfpNGgen.C_GenOld.GetFrom("VERTRAG", 22, ""))
 
         Dim strWhere As String = " T_KAT_ADRESS.TYP= '" & strTypAusgangRechnung & "'  AND VERTRAG_KOPF.DATUM_ABGESCHLOSSEN IS NULL AND VERTRAG_KOPF.DATUM_FREIGABE IS NOT NULL AND (ID_ADR_KU IS NULL OR ID_ADR_KU = " & intIDAdr & ")" &
                 WfpNGgen.C_Selection.ACL("VERTRAG_KOPF", intIDAclBM)
@@ -444,7 +444,7 @@ Fin:
     Public Shared Function GenHolzBMDt(ByVal pIdBM_Kopf As Integer, ByVal alID As ArrayList, ByVal pIstGrouping As Boolean, ByVal pNumberOfGroups As Integer, ByRef alFormat As ArrayList, ByVal pTypGenDt As String) As DataTable
         Dim dtreturn As DataTable = Nothing
 
-        Dim strTab As String = WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("BM_HDS"), 39)
+        Dim strTab As String = WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("BM_HDS"), 39, "")
 
         Dim strColumns As String = ""
         Dim strOrder As String = ""
@@ -479,7 +479,7 @@ Fin:
 
         ' The base FROM clause is swapped for a join that limits HAB to the piles linked to this
         ' notice through BM_HAB, so every configured column reads only this notice's wood.
-        strTab = Replace(strTab, WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("BM_HDS"), 39), $"HAB_KOPF INNER JOIN HAB On HAB.ID_HAB_KOPF = HAB_KOPF.ID INNER JOIN BM_HAB On BM_HAB.ID_HAB = HAB.ID And BM_HAB.ID_BM_KOPF = {pIdBM_Kopf}")
+        strTab = Replace(strTab, WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("BM_HDS"), 39, ""), $"HAB_KOPF INNER JOIN HAB On HAB.ID_HAB_KOPF = HAB_KOPF.ID INNER JOIN BM_HAB On BM_HAB.ID_HAB = HAB.ID And BM_HAB.ID_BM_KOPF = {pIdBM_Kopf}")
 
         ' SUBTOTAL is added after all configured columns. Every per-column loop below stops at
         ' alIstGrouping.Count, so this column is never summed or grouped and is only set
@@ -805,7 +805,7 @@ Fin:
                     p_brID = CInt("0" & pIds(0))
                 End If
                 Try
-                    Dim repcust As XtraReport = CylaRa.C_Reports.Get_R_CustAddon(pReportTemplatePath, p_brID)
+                    Dim repcust As XtraReport = CylaRa.C_Reports.Get_R_CustAddon(pReportTemplatePath, p_brID, 0)
                     repcust.DisplayName = System.IO.Path.GetFileName(pReportTemplatePath)
                     Return repcust
                 Catch ex As Exception
@@ -833,7 +833,7 @@ Fin:
                     p_brID = CInt("0" & pIds(0))
                 End If
                 Try
-                    Dim repcust As XtraReport = CylaRa.C_Reports.Get_R_CustAddon(pReportTemplatePath, p_brID)
+                    Dim repcust As XtraReport = CylaRa.C_Reports.Get_R_CustAddon(pReportTemplatePath, p_brID, 0)
                     repcust.DisplayName = System.IO.Path.GetFileName(pReportTemplatePath)
                     Return repcust
                 Catch ex As Exception
@@ -1370,7 +1370,7 @@ FIn:
 
         ucNummer.ValueCaption = locValue("1851")
         ucNummer.ValueMaxLenght = 20
-        cGenNr.gen(ucNummer)
+        cGenNr.gen(ucNummer, LanviVo.C_SharedData.ID_ACL)
         Dim strKopfNummer As String = ucNummer.Value
         If Not ucNummer.ValueLock Then
             Dim frmInputBox As New CalneRio.F_InputBox
@@ -1427,7 +1427,7 @@ FIn:
                 ' End)", and 9 is never chosen.
                 pMengeByRef += " When 1=1 Then " & dtVMenge.Rows(i).Item("ID")
             Else
-                Dim strSelectionTmp As String = WfpNGgen.C_Gen.GetFrom("HAB", 39)
+                Dim strSelectionTmp As String = WfpNGgen.C_Gen.GetFrom("HAB", 39, "")
                 Dim strWhere As String = pWhere
                 ' The selection is converted to a FROM clause and a WHERE clause. pWhere ties the
                 ' EXISTS test to the pile of the row being updated.
@@ -1612,7 +1612,7 @@ FIn:
 
                 For i As Integer = 0 To dtFill.Rows.Count - 1
                     Dim strSelection As String = dtFill.Rows(i).Item("SELEKTION_NG").ToString
-                    Dim strTable_Selection As String = WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("RECH_HDS"), 39)
+                    Dim strTable_Selection As String = WfpNGgen.C_Gen.GetFrom(WfpNGgen.C_Gen.TypGen("RECH_HDS"), 39, "")
                     Dim strWhere_Selection As String = ""
                     If strSelection <> "" Then
                         WfpNGgen.C_Sel.KonvToSQL(strSelection, "RECH_HDS", strTable_Selection, strWhere_Selection)

@@ -74,7 +74,7 @@ Partial Public Class c_hab
             If Len(strmelden) > 100 Then
                 strmelden = Mid(strmelden, 1, 100) & "..."
             End If
-            ucMssgBox(MeldungText("SI-HE-15{" & strmelden & "}"), ucMssgBoxTyp.Information, "", "")
+            C_MssgBox.ucMssgBox(MeldungText("SI-HE-15{" & strmelden & "}"), ucMssgBoxTyp.Information, "", "")
         End If
         '************************************************************************************************
 
@@ -101,9 +101,9 @@ Partial Public Class c_hab
 
         ' SpracheSelect
 
-        Dim loc = LoadColString(LocNr:=2,
-                        LocList:="2675,2676,2677,2678,431,432,434,573,575,576,723,327",
-                        sprache:="")
+        Dim loc = LoadColString(2,
+                        "2675,2676,2677,2678,431,432,434,573,575,576,723,327",
+                        "")
 
         Dim flg2 As Boolean = False
         ' The dialog repeats until a pass ends with flg2 True. A lock failure, a refused question
@@ -133,14 +133,14 @@ Partial Public Class c_hab
                 ' This is re-checked on every pass, because a header can be locked after
                 ' #tmp_Ander was filled.
                 If Not IsDBNull(dt.Rows(i)("DATUM_GESPERRT")) Then
-                    ucMssgBox(dt.Rows(i)("NAME") & " ist Gesperrt.$", ucMssgBoxTyp.Stop1, "", "")
+                    C_MssgBox.ucMssgBox(dt.Rows(i)("NAME") & " ist Gesperrt.$", ucMssgBoxTyp.Stop1, "", "")
                     flg2 = False
                     Exit For
                 End If
 
                 ' OrElse skips LockOn when the header is open in a form. Only headers locked here
                 ' go into listHab_kopf, so Nachlauf releases just those.
-                If c_mdiRun.RunF_HAB_isOpen(ID_HAB_KOPF:=dt.Rows(i)("ID")) OrElse LockOn(NameTable:="ID_HAB_KOPF", IDNR:=dt.Rows(i)("ID")) = False Then
+                If c_mdiRun.RunF_HAB_isOpen(dt.Rows(i)("ID")) OrElse LockOn("ID_HAB_KOPF", dt.Rows(i)("ID")) = False Then
                     flg2 = False
                     Exit For
                 End If
@@ -247,7 +247,7 @@ Partial Public Class c_hab
                                          & " ORDER BY HAB_KOPF.NAME, HAB_KOPF.DATUM_HAB "
 
 
-                            If GridHelp(parentForm, loc("327"), strmelden, xsql) Then
+                            If C_Position.GridHelp(parentForm, loc("327"), strmelden, xsql) Then
                                 ' The "0" prefix turns an empty result into 0, and "12" becomes
                                 ' "012", which is still 12. A confirmed pick without an ID leaves
                                 ' flg2 True, so the loop ends without changes.
@@ -426,7 +426,7 @@ Partial Public Class c_hab
 ' Every pass that gets past the dialog ends here and releases its locks before the loop test.
 Nachlauf:
             For i = 0 To listHab_kopf.Count - 1
-                LockOff(NameTable:="ID_HAB_KOPF", IDNR:=listHab_kopf.Item(i))
+                LockOff("ID_HAB_KOPF", listHab_kopf.Item(i))
             Next
         Loop
         ' #tmp_Ander belongs to the connection's session. It is dropped here on completion, or on

@@ -97,7 +97,7 @@ Again_Senden:
 
         ' The form key depends on whether the date code was given. Cancelling drops the temp table
         ' and leaves the result False.
-        If Not F_IZ_Ribb.RunMDI(IIf(mRechExist, "RECHANDR_HDS", "ANDERUNG_HDS"), 0, , CaptionOfHiz) Then
+        If Not F_IZ_Ribb.RunMDI(IIf(mRechExist, "RECHANDR_HDS", "ANDERUNG_HDS"), 0, False, CaptionOfHiz) Then
             DorlaVex.C_Data.ExecuteSQL("DROP TABLE #tmp_Ander") 'Nur an diesem Ort
             GoTo Ende1
         End If
@@ -295,7 +295,7 @@ Ende1:
 
             Verträge_Auswahl = New F_Vertrag_Auswahl
 
-            ExistCond = MidetorNGgen.C_GenOld.GetFrom("VERTRAG", 25, MidetorNGgen.C_GenOld.GetFrom("VERTRAG", 22))
+            ExistCond = MidetorNGgen.C_GenOld.GetFrom("VERTRAG", 25, MidetorNGgen.C_GenOld.GetFrom("VERTRAG", 22, ""))
             If Verträge_Auswahl.Run(mVerKopfId_Value, ExistCond, Cond_Where, "'" & Replace(Convert.ToString(pSender.parent.mainview.GetRowCellValue(pSender.parent.mainview.FocusedRowHandle, "TYP")), "'", "''") & "'") Then
                 Dim tmpDt As DataTable
                 ' The chosen ID must convert to Integer. It is both written back as the contract

@@ -178,6 +178,18 @@ Partial Public Class c_hab
 
    End Function
 
+   ' The tab form is shown: the wait form opened by RunHabFormTab closes.
+   Private Shared Sub frm_Shown(sender As Object, e As EventArgs)
+      WaitFormDialog.CloseForm()
+   End Sub
+
+   ' The tab control decides through Closing whether its form may close (False keeps it open).
+   Private Shared Sub pv_frmHabTab_FormClosing(sender As Object, e As FormClosingEventArgs)
+      For Each ctrl As Control In CType(sender, Form).Controls
+         If TypeOf ctrl Is IHabTabControls AndAlso Not CType(ctrl, IHabTabControls).Closing() Then e.Cancel = True
+      Next
+   End Sub
+
    Public Shared Function getFormCaption(ByVal pIdHabKopf As Integer) As String
 
       Dim tmpText As String = "HAB "
@@ -216,10 +228,10 @@ Partial Public Class c_hab
             Select Case pListGroupsBox.Item(n).Controls(m).Name
                Case "uctLosNr", "ucdLos"
                Case Else
-                  If TypeOf (pListGroupsBox.Item(n).Controls(m)) Is ObraBex.IWfpControls Then
+                  If TypeOf (pListGroupsBox.Item(n).Controls(m)) Is ObraBex.IMidetorControls Then
                      ' Or keeps any lock a control already had. In head mode nothing changes here,
                      ' while in lot mode every field except the lot number fields gets locked.
-                     CType(pListGroupsBox.Item(n).Controls(m), ObraBex.IWfpControls).ValueLock = CType(pListGroupsBox.Item(n).Controls(m), ObraBex.IWfpControls).ValueLock Or Not (pIsKopf)
+                     CType(pListGroupsBox.Item(n).Controls(m), ObraBex.IMidetorControls).ValueLock = CType(pListGroupsBox.Item(n).Controls(m), ObraBex.IMidetorControls).ValueLock Or Not (pIsKopf)
                   End If
             End Select
          Next m
@@ -239,8 +251,8 @@ Partial Public Class c_hab
 
             Ctrls = pControlsCol.Find(ctrlname, True)
             If Ctrls.Length Then
-               If TypeOf (Ctrls(0)) Is ObraBex.IWfpControls Then
-                  CType(Ctrls(0), ObraBex.IWfpControls).ValueLock = pIsKopf
+               If TypeOf (Ctrls(0)) Is ObraBex.IMidetorControls Then
+                  CType(Ctrls(0), ObraBex.IMidetorControls).ValueLock = pIsKopf
                End If
             End If
          End If

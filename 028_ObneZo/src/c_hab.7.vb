@@ -19,7 +19,7 @@ Partial Public Class c_hab
 
         Dim dtMantel As DataTable
         Dim dtCommand As DataTable
-        Dim cHab As New WfpNGcHAB.C_hab
+        Dim cHab As New WfpTimber.TimberCalculator
 
         Dim sBefehl As String
         Dim cParams() As SqlParameter
@@ -218,7 +218,7 @@ Partial Public Class c_hab
                 ' sStkl is read after this call for ID_T_STKL. Decimal values in the UPDATE have
                 ' commas replaced by dots so that culture-formatted numbers become valid SQL
                 ' literals.
-                WfpNGcHAB.C_hab.CalculateStkl(sStkl, "", dtMantel.Rows(i).Item("ID_T_HOLZSORTE").ToString(), dtMantel.Rows(i).Item("DAVDURCH").ToString(), False, dtMantel.Rows(i).Item("DAVRINDE").ToString(), dtMantel.Rows(i).Item("ID_T_RINDENKENNZ").ToString())
+                WfpTimber.TimberCalculator.CalculateStkl(sStkl, "", dtMantel.Rows(i).Item("ID_T_HOLZSORTE").ToString(), dtMantel.Rows(i).Item("DAVDURCH").ToString(), False, dtMantel.Rows(i).Item("DAVRINDE").ToString(), dtMantel.Rows(i).Item("ID_T_RINDENKENNZ").ToString())
                 ' Prozentuelle Verteilung von Mantel-Stk auf die HAB Sortimente
                 DorlaVex.C_Data.ExecuteSQL("UPDATE HAB SET HAB.ID_T_HOLZART = " & IIf(IsDBNull(dtMantel.Rows(i).Item("ID_T_HOLZART")), "NULL", dtMantel.Rows(i).Item("ID_T_HOLZART")) & "," _
                                                                                  & "HAB.ID_T_HOLZSORTE = " & IIf(IsDBNull(dtMantel.Rows(i).Item("ID_T_HOLZSORTE")), "NULL", dtMantel.Rows(i).Item("ID_T_HOLZSORTE")) & "," _

@@ -1,10 +1,10 @@
 #Region "Option/Imports"
 Option Explicit On
 
-Imports ObneZo.DorlaVex
-Imports ObneZo.LanviVo
-Imports ObneZo.MidetorLocCore
-Imports ObneZo.ValvaLia
+Imports DorlaVex
+Imports LanviVo
+Imports MidetorLocCore
+Imports ValvaLia
 #End Region
 Partial Public Class c_hab
 

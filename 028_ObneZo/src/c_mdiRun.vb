@@ -1,4 +1,5 @@
 Imports LanviVo
+Imports LanviVo.C_MssgBox
 Imports CalbeTra
 Imports ValvaLia
 Imports DorlaVex

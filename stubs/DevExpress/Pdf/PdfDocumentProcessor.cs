@@ -29,6 +29,8 @@ namespace DevExpress.Pdf
         byte[] bytes;
         public event PdfPasswordRequestedEventHandler PasswordRequested;
         public void CloseDocument() { Document = null; bytes = null; }
+        /// <summary>Starts an empty document that AppendDocument fills; path names the file it is for.</summary>
+        public void CreateEmptyDocument(string path) { Document = new PdfDocument(); bytes = null; }
         public void SaveDocument(string path) { if (bytes != null) File.WriteAllBytes(path, bytes); }
         public void SaveDocument(string path, PdfSaveOptions options) { SaveDocument(path); }
         public void AttachFile(PdfFileAttachment attachment) { Document.FileAttachments.Add(attachment); }

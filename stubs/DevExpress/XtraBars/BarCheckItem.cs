@@ -9,6 +9,7 @@ namespace DevExpress.XtraBars
         public BarCheckStyles CheckStyle { get; set; }
         /// <summary>The radio group of the item; kept.</summary>
         public int GroupIndex { get; set; }
+        public bool BindableChecked { get { return Checked; } set { Checked = value; } }
         public bool Checked
         {
             get { return isChecked; }

@@ -14,6 +14,7 @@ namespace DevExpress.XtraBars
         public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
         public object Tag { get; set; }
+        public bool Visible { get => Visibility != BarItemVisibility.Never; set => Visibility = value ? BarItemVisibility.Always : BarItemVisibility.Never; }
         /// <summary>Never hides the item's button; the other values show it.</summary>
         public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
         private BarItemVisibility _visibility = BarItemVisibility.Always;

@@ -19,5 +19,11 @@ namespace DevExpress.XtraBars.Docking
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public IButtonProperties Properties { get { return this; } }
+        public CustomHeaderButton() { }
+        public CustomHeaderButton(string caption, bool useCaption, ImageOptions imageOptions, ButtonStyle style, string toolTip, int groupIndex, bool enabled, object superTip, bool visible, bool isChecked, bool useImage, AppearanceObject appearance, object tag, int visibleIndex)
+        {
+            Caption = caption; Style = style; GroupIndex = groupIndex; Enabled = enabled; Visible = visible; Checked = isChecked; Tag = tag;
+            if (imageOptions != null) ImageIndex = imageOptions.ImageIndex;
+        }
     }
 }

@@ -14,6 +14,8 @@ namespace DevExpress.XtraBars.Docking2010
         public BaseView View { get; set; }
         public List<BaseView> ViewCollection { get; } = new List<BaseView>();
         public object MenuManager { get; set; }
+        public object Images { get; set; }
+        public DevExpress.Utils.DefaultBoolean ShowThumbnailsInTaskBar { get; set; }
         public Control ContainerControl
         {
             get { return container; }

@@ -17,6 +17,8 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;
+        /// <summary>The ribbon the group is shown in, as set by its form.</summary>
+        public RibbonControl Ribbon { get; set; }
         /// <summary>Raised when the caption button of the group is clicked.</summary>
         public event RibbonPageGroupEventHandler CaptionButtonClick;
         public void PerformCaptionButtonClick() { CaptionButtonClick?.Invoke(this, new RibbonPageGroupEventArgs(this)); }

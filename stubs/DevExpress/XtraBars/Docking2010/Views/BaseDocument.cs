@@ -8,5 +8,8 @@ namespace DevExpress.XtraBars.Docking2010.Views
         public System.Windows.Forms.Form Form => Control as System.Windows.Forms.Form;
         public string Caption { get; set; }
         public string ControlName { get; set; }
+        public object Tag { get; set; }
+        public string Header { get; set; }
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
     }
 }

@@ -6,6 +6,7 @@ namespace DevExpress.XtraBars.Docking2010.Views
     {
         public BaseView() { }
         public BaseView(System.ComponentModel.IContainer container) { container?.Add(this); }
+        public BaseViewController Controller { get; } = new BaseViewController();
         internal virtual void Build(System.Windows.Forms.Control container) { }
     }
 }

@@ -15,6 +15,10 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public int RowIndex { get; set; }
         public int ColumnSpan { get; set; } = 1;
         public int RowSpan { get; set; } = 1;
+        public int Width { get; set; }
+        public int Height { get; set; }
+        public void BeginUpdate() { }
+        public void EndUpdate() { MaximizedControl?.PerformLayout(); }
         public bool IsFloating { get; set; }
         /// <summary>Docks a floating document back into the view's group.</summary>
         public void DockTo(StackGroup group) { IsFloating = false; }

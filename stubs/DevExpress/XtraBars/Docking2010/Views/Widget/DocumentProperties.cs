@@ -7,5 +7,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
     {
         public DefaultBoolean AllowClose { get; set; }
         public DefaultBoolean AllowDragging { get; set; }
+        public DefaultBoolean AllowFloat { get; set; }
     }
 }

@@ -17,6 +17,10 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public List<RowDefinition> Rows { get; } = new List<RowDefinition>();
         public List<BaseDocument> Documents { get; } = new List<BaseDocument>();
         public LayoutMode LayoutMode { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowDocumentStateChangeAnimation { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowDragDropWobbleAnimation { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowStartupAnimation { get; set; }
+        public DevExpress.Utils.DefaultBoolean UseLoadingIndicator { get; set; }
         public StackGroup RootContainer { get; } = new StackGroup();
         /// <summary>The group documents are docked to: the root container.</summary>
         public StackGroup DocumentGroup { get { return RootContainer; } }

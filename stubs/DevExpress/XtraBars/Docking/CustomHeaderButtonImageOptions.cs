@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraBars.Docking.CustomHeaderButtonImageOptions.
+namespace DevExpress.XtraBars.Docking
+{
+    public class CustomHeaderButtonImageOptions : DevExpress.Utils.ImageOptions { }
+}
