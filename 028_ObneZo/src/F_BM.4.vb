@@ -207,7 +207,7 @@ Partial Public Class F_BM
             dtADR.Dispose()
             ' A missing customer, or a NULL one, leaves intID at 0 and no address form is opened.
             If intID <> 0 Then
-                RunF_Adr(Me, intID)
+                RunF_Adr(Me, intID, "")
             End If
         End If
     End Sub

@@ -21,8 +21,10 @@ Public Class c_hab_Kopie
                 vals.Add(col.ColumnName)
             End If
         Next
-        Return CInt(C_Data.Table("INSERT INTO " & pTable & " (" & String.Join(",", cols) & ") SELECT " & String.Join(",", vals) &
-                                 " FROM " & pTable & " WHERE ID = @ID SELECT SCOPE_IDENTITY()", pars.ToArray).Rows(0)(0))
+        ' C_Data.Table runs only SELECT text with parameters, so the insert runs first and the new ID is read after it.
+        C_Data.ExecuteSQL("INSERT INTO " & pTable & " (" & String.Join(",", cols) & ") SELECT " & String.Join(",", vals) &
+                          " FROM " & pTable & " WHERE ID = @ID", pars.ToArray)
+        Return CInt(C_Data.Table("SELECT MAX(ID) FROM " & pTable).Rows(0)(0))
     End Function
 
     Private Shared Function Changes() As Dictionary(Of String, Object)
@@ -30,6 +32,14 @@ Public Class c_hab_Kopie
         d("ID_USERS_ANDERUNG") = C_SharedData.ID_User
         d("DATUM_ANDERUNG") = Now
         Return d
+    End Function
+
+    ''' <summary>Copies a header without its entries (0: a new empty header of the user's ACL). Returns the new ID.</summary>
+    Public Function Kopie_HAB_KOPF_Only(pIdHabKopf As Integer) As Integer
+        If pIdHabKopf <> 0 Then Return CopyRow("HAB_KOPF", pIdHabKopf, Changes())
+        C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (ID_ACL, ID_USERS, DATUM) VALUES (@ACL, @USR, GETDATE())",
+                          C_Data.ParBindInt32("@ACL", C_SharedData.ID_ACL), C_Data.ParBindInt32("@USR", C_SharedData.ID_User))
+        Return CInt(C_Data.Table("SELECT MAX(ID) FROM HAB_KOPF").Rows(0)(0))
     End Function
 
     ''' <summary>Copies a timber entry into the same header.</summary>
