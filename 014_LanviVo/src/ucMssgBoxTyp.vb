@@ -231,4 +231,15 @@ Public Enum ucMssgBoxTyp
     YesNoQuestion = Sicher
     ucMbYesNo = Sicher
     yesNo4 = Sicher
+    ''' <summary>
+    ''' Names the contract, forest-plan and delivery forms and c_mdiRun pass.
+    ''' </summary>
+    ThrowExclamation = Fehler
+    ucMssgError = Fehler
+    ucMB_Fehler = Fehler
+    tcYesNo = Sicher
+    BtnJaNein = Sicher
+    ucMB_Sicher = Sicher
+    tcYesNoCancel = SicherAbrech
+    YESNOCANC = SicherAbrech
 End Enum
