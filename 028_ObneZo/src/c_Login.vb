@@ -58,7 +58,11 @@ Public Class C_Login
     Public Shared Function LogInWindowsUser() As String
         Dim strUser As String = New String(" "c, 50)
         Dim lSize As Integer = 50
-        Call GetUserName(strUser, lSize)
+        Try
+            Call GetUserName(strUser, lSize)
+        Catch ex As DllNotFoundException ' no advapi32 (Mono outside Windows): the session's user
+            Return Environment.UserName
+        End Try
         ' GetUserNameA writes a NUL-terminated name, and only the text before the NUL is kept.
         Dim UserName As String = strUser.Substring(0, strUser.IndexOf(Chr(0)))
         Return UserName
