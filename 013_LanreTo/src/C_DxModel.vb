@@ -27,6 +27,35 @@ Public Class C_DxModel
         Return True
     End Function
 
+    ''' <summary>
+    ''' A cockpit tile's grid layout (028 C_Cockpit) under its module tag within a model: kept in MODELS_COCKPIT.
+    ''' </summary>
+    Public Shared Sub CockpitModelInsert(ByVal pModuleTag As String, ByVal pIdModel As String, ByVal pGrid As DevExpress.XtraGrid.GridControl)
+        Dim id As Integer
+        If pGrid Is Nothing OrElse pGrid.MainView Is Nothing OrElse Not Integer.TryParse(pIdModel, id) Then Exit Sub
+        Using ms As New MemoryStream()
+            pGrid.MainView.SaveLayoutToStream(ms)
+            Dim pars = Function() New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", id), C_Data.ParBindNVarCh("TAG", 100, pModuleTag), C_Data.ParBindVarBinary("S", ms.ToArray())}
+            C_Data.ExecuteSQL("DELETE FROM MODELS_COCKPIT WHERE ID_MODELS = @ID AND MODULE_TAG = @TAG", pars())
+            C_Data.ExecuteSQL("INSERT INTO MODELS_COCKPIT (ID_MODELS, MODULE_TAG, MODEL_STREAM) VALUES (@ID, @TAG, @S)", pars())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Restores the layout CockpitModelInsert kept for the tile in that model; False when there is none.
+    ''' </summary>
+    Public Shared Function CockpitModelLoad(ByVal pModuleTag As String, ByVal pIdModel As String, ByVal pGrid As DevExpress.XtraGrid.GridControl) As Boolean
+        Dim id As Integer
+        If pGrid Is Nothing OrElse pGrid.MainView Is Nothing OrElse Not Integer.TryParse(pIdModel, id) Then Return False
+        Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM FROM MODELS_COCKPIT WHERE ID_MODELS = @ID AND MODULE_TAG = @TAG",
+                                           New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", id), C_Data.ParBindNVarCh("TAG", 100, pModuleTag)})
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return False
+        Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
+            pGrid.MainView.RestoreLayoutFromStream(ms)
+        End Using
+        Return True
+    End Function
+
     Private Shared Function StreamBytes(ByVal pStream As Stream) As Object
         If pStream Is Nothing Then Return DBNull.Value
         If pStream.CanSeek Then pStream.Position = 0

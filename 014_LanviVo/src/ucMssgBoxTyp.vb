@@ -204,4 +204,10 @@ Public Enum ucMssgBoxTyp
     MsgBoxInfo = Info
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
+    ''' <summary>
+    ''' Names the main window (028 F_Main_Ribb) passes: error (arrow, exclamation) and info boxes.
+    ''' </summary>
+    vbExclamation = Fehler
+    Pfeil = Fehler
+    ucMssgBoxOK = Info
 End Enum

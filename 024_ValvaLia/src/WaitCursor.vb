@@ -133,6 +133,13 @@ Public Class WaitCursor
     End Sub
 
 
+    ''' <summary>
+    ''' Shown handler of a form opened under the wait cursor (028 C_Main_TreeView): the cursor closes once the form shows.
+    ''' </summary>
+    Public Shared Sub midetorG_Form_Shown(sender As Object, e As EventArgs)
+        Close()
+    End Sub
+
     Public Class CustomWaitCursorOverlayPainter
         Inherits OverlayWindowPainterBase
 

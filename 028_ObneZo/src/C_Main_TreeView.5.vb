@@ -1,3 +1,4 @@
+Imports ObneZo.c_mdiRun
 Imports ObneZo.FileDirs
 Imports ObneZo.FileDirs.FileDirs
 Imports ObneZo.MidetorG

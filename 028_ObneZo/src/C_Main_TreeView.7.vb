@@ -16,7 +16,7 @@ Partial Public Class C_Main_TreeView
     ''' that hand off to c_mdiRun, and table forms whose Run result is discarded, leave the result
     ''' False. bolNew is only used by PERSRECHTE.
     ''' </summary>
-    Public Shared Function tsb_Bearbeiten(ByRef MainForm As DevExpress.XtraBars.Ribbon.RibbonForm, tvSelectedNode As String, ByRef SelID As Integer, bolReadOnly As Boolean, bolNew As Boolean) As Boolean
+    Public Shared Function tsb_Bearbeiten(ByRef MainForm As DevExpress.XtraBars.Ribbon.RibbonForm, tvSelectedNode As String, ByRef SelID As Integer, bolReadOnly As Boolean, Optional bolNew As Boolean = False) As Boolean
         Dim bolSuccess As Boolean = False
         ' frmTmp is declared As Object, so every call on it is late-bound. Run and Dispose are
         ' found by name at run time, which needs Option Strict Off. A mismatched argument list

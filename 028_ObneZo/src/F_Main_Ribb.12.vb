@@ -28,13 +28,13 @@ Partial Public Class F_Main_Ribb
         ' and the cast assumes that prefix matches the item type. A bbi-named item that is not a
         ' BarButtonItem throws InvalidCastException.
         For z = 0 To rpgSpecialAktionen.ItemLinks.Count - 1
-            If Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bbi" Then
+            If Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bbi" Then
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarButtonItem).Visibility = BarItemVisibility.Never
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarButtonItem).Enabled = True
-            ElseIf Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bsi" Then
+            ElseIf Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bsi" Then
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarSubItem).Visibility = BarItemVisibility.Never
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarSubItem).Enabled = True
-            ElseIf Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bci" Then
+            ElseIf Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bci" Then
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarCheckItem).Visibility = BarItemVisibility.Never
                 CType(rpgSpecialAktionen.ItemLinks(z).Item, BarCheckItem).Enabled = True
             End If
@@ -43,7 +43,7 @@ Partial Public Class F_Main_Ribb
         ' All ADR_ nodes share the address actions and are then collapsed to "ADR". "ADR" has no
         ' Case of its own, so it reaches Case Else, which tests tlSelNodeKey() rather than this
         ' parameter.
-        If Left(pTvSelectedNode, 4) = "ADR_" Then
+        If Strings.Left(pTvSelectedNode, 4) = "ADR_" Then
             ' In read-only mode the journal and serial-change buttons stay hidden, while the call
             ' and export buttons still appear.
             If Not pReadOnly Then
@@ -66,7 +66,7 @@ Partial Public Class F_Main_Ribb
                 bbiLogistikUsersUnlock.Visibility = BarItemVisibility.Always
             End If
             pTvSelectedNode = "ADR"
-        ElseIf Left(pTvSelectedNode, 12) = "HOLZVERTRAGE" Then
+        ElseIf Strings.Left(pTvSelectedNode, 12) = "HOLZVERTRAGE" Then
             pTvSelectedNode = "HOLZVERTRAGE"
         End If
         '-----------------------------------------------------------
@@ -327,17 +327,17 @@ Partial Public Class F_Main_Ribb
         ' first visible item. Items whose names lack one of the three prefixes never count.
         For z = 0 To rpgSpecialAktionen.ItemLinks.Count - 1
 
-            If Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bbi" Then
+            If Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bbi" Then
                 If CType(rpgSpecialAktionen.ItemLinks(z).Item, BarButtonItem).Visibility = BarItemVisibility.Always Then
                     result = True
                     Exit For
                 End If
-            ElseIf Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bsi" Then
+            ElseIf Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bsi" Then
                 If CType(rpgSpecialAktionen.ItemLinks(z).Item, BarSubItem).Visibility = BarItemVisibility.Always Then
                     result = True
                     Exit For
                 End If
-            ElseIf Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bci" Then
+            ElseIf Strings.Left(rpgSpecialAktionen.ItemLinks(z).Item.Name, 3) = "bci" Then
                 If CType(rpgSpecialAktionen.ItemLinks(z).Item, BarCheckItem).Visibility = BarItemVisibility.Always Then
                     result = True
                     Exit For

@@ -229,7 +229,7 @@ Partial Public Class F_Main_Ribb
         If C_Optionen.GetNumber("SICHERUNG_DB_AM_SCHLIESSEN") = 1 Then
             If C_Optionen.GetNumber("SICHERUNG_DB_AM_SCHLIESSEN_FRAGEN") = 0 OrElse
                 C_MssgBox.Meldung("SI-G1-01", ucMssgBoxTyp.JaNein, "", "") = MsgBoxResult.Yes Then
-                Dim db = New LanreTo.C_DBmaintenance(Me)
+                Dim db = New C_DBmaintenance(Me)
                 db.BackupDB(False)
             End If
         End If

@@ -56,7 +56,7 @@ Partial Public Class F_Main_Ribb
         ' Only nodes whose key starts with ADR are checked, and they are checked against the
         ' rights of the ADR_SERVICE node rather than their own. WARENKATALOG is never blocked
         ' here.
-        If tlSelNodeKey <> "WARENKATALOG" AndAlso Left(tlSelNodeKey, 3) = "ADR" AndAlso C_Rights.IsNodeReadOnly("ADR_SERVICE") Then
+        If tlSelNodeKey <> "WARENKATALOG" AndAlso Strings.Left(tlSelNodeKey, 3) = "ADR" AndAlso C_Rights.IsNodeReadOnly("ADR_SERVICE") Then
             C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.vbExclamation + ucMssgBoxBtn.OK)
             Exit Sub
         End If

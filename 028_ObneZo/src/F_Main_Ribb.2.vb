@@ -1,4 +1,4 @@
-Imports ObneZo.LanviVo
+Imports LanviVo
 Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.AIIntegration
@@ -12,11 +12,11 @@ Imports DevExpress.DXperience
 Imports DevExpress.LookAndFeel
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraRichEdit
-Imports ObneZo.CalbeTra
-Imports ObneZo.DorlaVex
+Imports CalbeTra
+Imports DorlaVex
 Imports ObneZo.MidetorLocCore
-Imports ObneZo.LanreTo
-Imports ObneZo.CalneRio
+Imports LanreTo
+Imports CalneRio
 
 Partial Public Class F_Main_Ribb
   Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -15,7 +15,7 @@ Imports LanreTo
 Partial Public Class F_Main_Ribb
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub RefreshListView(ByVal SelID As String)
+    Private Sub RefreshListView(Optional ByVal SelID As String = "")
         Dim al As New ArrayList
         Dim strColVis() As String
         Dim strNodeKey As String = tlSelNodeKey()

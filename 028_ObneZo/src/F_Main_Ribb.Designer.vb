@@ -211,7 +211,7 @@ Partial Class F_Main_Ribb
         Me.gcGridFilter = New DevExpress.XtraEditors.GroupControl()
         Me.scGrid = New DevExpress.XtraEditors.SearchControl()
         Me.llTreeviewDoubleClick = New DevExpress.XtraEditors.LabelControl()
-        Me.ucDataPreview = New MidetorAI.ucHtmlPreview()
+        Me.ucDataPreview = New ucHtmlPreview()
         Me.xtpUserControl = New DevExpress.XtraTab.XtraTabPage()
         Me.pmAppearance = New DevExpress.XtraBars.PopupMenu(Me.components)
         Me.RibbonPageGroup1 = New DevExpress.XtraBars.Ribbon.RibbonPageGroup()

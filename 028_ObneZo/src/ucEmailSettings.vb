@@ -59,6 +59,11 @@ Public Class ucEmailSettings
         MidetorLocCore.C_Loc.LoadFormStrings(Me, "ucEmailSettings", True)
     End Sub
 
+    ' A function of its own: where the directory library is missing (Mono), loading it fails inside RefreshData's Try.
+    Private Shared Function CurrentUserPrincipal() As Object
+        Return DirectoryServices.AccountManagement.UserPrincipal.Current
+    End Function
+
     Public Function RefreshData() As DataRow
         peSystemErrorInfo.Visible = False
         lcSystemErrorInfo.Visible = False
@@ -68,7 +73,7 @@ Public Class ucEmailSettings
         Try
             ' UserPrincipal.Current throws when no directory account can be resolved. The warning
             ' is shown and loading continues with the stored settings.
-            Dim UserPrincipal = DirectoryServices.AccountManagement.UserPrincipal.Current
+            Dim UserPrincipal = CurrentUserPrincipal()
             uctMailSystemFrom.Value = UserPrincipal.EmailAddress
             uctMailSystemUsername.Value = UserPrincipal.UserPrincipalName
             UserPrincipal = Nothing

@@ -8,5 +8,7 @@ namespace DevExpress.Skins
         public static bool MdiFormSkinsEnabled { get; private set; }
         public static void EnableFormSkins() { FormSkinsEnabled = true; }
         public static void EnableMdiFormSkins() { MdiFormSkinsEnabled = true; }
+        public static bool AllowFormSkins => FormSkinsEnabled;
+        public static void DisableFormSkins() { FormSkinsEnabled = false; }
     }
 }

@@ -7,6 +7,7 @@ namespace DevExpress.XtraBars
     public class BarButtonItem : BarItem
     {
         public BarButtonStyle ButtonStyle { get; set; }
+        public BarItemAppearances ItemAppearance { get; } = new BarItemAppearances();
         /// <summary>The popup menu shown under the button; kept, a click raises ItemClick.</summary>
         public PopupMenu DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }

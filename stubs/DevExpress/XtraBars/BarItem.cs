@@ -10,6 +10,7 @@ namespace DevExpress.XtraBars
         private ToolStripItem _strip;
         public string Caption { get => Strip.Text; set => Strip.Text = value; }
         public int Id { get; set; }
+        public string Description { get; set; } = "";
         public string Name { get; set; } = "";
         public BarManagerCategory Category { get; set; }
         public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }

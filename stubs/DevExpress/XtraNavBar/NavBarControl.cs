@@ -46,6 +46,12 @@ namespace DevExpress.XtraNavBar
         /// <summary>A drop on the control: the active group, at the end of its links.</summary>
         public event EventHandler<DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs> NavDragDrop;
         protected override void OnDragDrop(DragEventArgs e) { base.OnDragDrop(e); NavDragDrop?.Invoke(this, new DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs(e, ActiveGroup, -1)); }
+        public object LargeImages { get; set; }
+        public object SmallImages { get; set; }
+        /// <summary>The appearances of the bar's elements (kept, not drawn).</summary>
+        public List<DevExpress.Utils.AppearanceObject> Appearance { get; } = new List<DevExpress.Utils.AppearanceObject>();
+        public void BeginUpdate() { SuspendLayout(); }
+        public void EndUpdate() { ResumeLayout(); }
         public void BeginInit() { }
         public void EndInit() { ActiveGroup = activeGroup; }
     }

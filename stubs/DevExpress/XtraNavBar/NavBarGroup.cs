@@ -18,5 +18,9 @@ namespace DevExpress.XtraNavBar
         public int GroupClientHeight { get; set; }
         public NavBarGroupStyle GroupStyle { get; set; }
         public bool NavigationPaneVisible { get; set; } = true;
+        public object Tag { get; set; }
+        public int SmallImageIndex { get; set; } = -1;
+        public int LargeImageIndex { get; set; } = -1;
+        public bool Visible { get; set; } = true;
     }
 }

@@ -4,7 +4,7 @@ using DevExpress.Utils;
 
 namespace DevExpress.XtraNavBar
 {
-    public class NavBarGroupControlContainer : Panel
+    public class NavBarGroupControlContainer : NavBarControlContainer
     {
         public AppearanceObject Appearance { get; } = new AppearanceObject();
     }

@@ -85,6 +85,13 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (Convert.ToString(GetRowCellValue(i, fieldName)) == Convert.ToString(value)) return i;
             return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         }
+        /// <summary>The handle of the first row from startRowHandle on whose column value equals the value (as text), or GridControl.InvalidRowHandle.</summary>
+        public int LocateByValue(int startRowHandle, GridColumn column, object value)
+        {
+            for (int i = Math.Max(0, startRowHandle); column != null && i < RowCount; i++)
+                if (Convert.ToString(GetRowCellValue(i, column)) == Convert.ToString(value)) return i;
+            return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        }
         /// <summary>A row handle is the list index, so this is the row's cell value.</summary>
         public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) { return GetRowCellValue(listSourceRowIndex, fieldName); }
         public int TopRowIndex { get; set; }

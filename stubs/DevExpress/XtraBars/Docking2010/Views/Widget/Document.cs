@@ -18,6 +18,17 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public bool IsFloating { get; set; }
         /// <summary>Docks a floating document back into the view's group.</summary>
         public void DockTo(StackGroup group) { IsFloating = false; }
+        /// <summary>Docks the document beside another: below it (Vertical) or right of it (Horizontal), in the view's table.</summary>
+        public void DockTo(BaseDocument target, System.Windows.Forms.Orientation orientation)
+        {
+            IsFloating = false;
+            if (!(target is Document t)) return;
+            bool below = orientation == System.Windows.Forms.Orientation.Vertical;
+            ColumnIndex = below ? t.ColumnIndex : t.ColumnIndex + t.ColumnSpan;
+            RowIndex = below ? t.RowIndex + t.RowSpan : t.RowIndex;
+        }
+        public object Tag { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public DocumentProperties Properties { get; } = new DocumentProperties();
         public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
         /// <summary>Raised by RaiseCustomButtonClick for one of CustomHeaderButtons.</summary>

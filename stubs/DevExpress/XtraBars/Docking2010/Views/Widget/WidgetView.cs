@@ -18,6 +18,11 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public List<BaseDocument> Documents { get; } = new List<BaseDocument>();
         public LayoutMode LayoutMode { get; set; }
         public StackGroup RootContainer { get; } = new StackGroup();
+        /// <summary>Floating documents (the stand-in floats none).</summary>
+        public List<BaseDocument> FloatDocuments { get; } = new List<BaseDocument>();
+        public DevExpress.Utils.DefaultBoolean AllowDocumentStateChangeAnimation { get; set; }
+        public void BeginUpdate() { }
+        public void EndUpdate() { }
         /// <summary>The group documents are docked to: the root container.</summary>
         public StackGroup DocumentGroup { get { return RootContainer; } }
         public event EventHandler<QueryControlEventArgs> QueryControl;
