@@ -14,5 +14,6 @@ namespace DevExpress.LookAndFeel
         public void SetSkinStyle(SkinSvgPalette palette) { SkinName = palette.SkinName; PaletteName = palette.Name; }
         public string PaletteName { get; set; }
         public string ActiveSkinName { get { return ActiveLookAndFeel.SkinName; } }
+        public string ActiveSvgPaletteName { get { return ActiveLookAndFeel.PaletteName ?? ""; } }
     }
 }

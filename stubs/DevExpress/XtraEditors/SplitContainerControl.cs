@@ -5,6 +5,9 @@ namespace DevExpress.XtraEditors
 {
     public class SplitContainerControl : SplitContainer
     {
+        /// <summary>The panel that keeps its size when the control is resized (the values are those of FixedPanel).</summary>
+        public new SplitFixedPanel FixedPanel { get { return (SplitFixedPanel)base.FixedPanel; } set { base.FixedPanel = (FixedPanel)value; } }
+        public bool ShowCaption { get; set; }
         /// <summary>True: the panels stand side by side (a vertical splitter bar).</summary>
         public bool Horizontal
         {

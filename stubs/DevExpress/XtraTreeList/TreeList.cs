@@ -18,6 +18,8 @@ namespace DevExpress.XtraTreeList
     /// and raises the node events from the TreeView's events. Its layout (the columns' order, sorting and widths) is saved as XML.</summary>
     public class TreeList : TreeView, ISupportInitialize
     {
+        /// <summary>Opens the focused node's text for editing where the tree allows label editing.</summary>
+        public void ShowEditor() { if (LabelEdit) SelectedNode?.BeginEdit(); }
         int nextId, topVisibleNodeIndex;
         TreeListNode focusedNode;
         bool syncing;

@@ -13,6 +13,11 @@ namespace DevExpress.XtraEditors.Repository
         public DateTime MinDate { get { return MinValue; } set { MinValue = value; } }
         public DateTime MaxDate { get { return MaxValue; } set { MaxValue = value; } }
         public bool ShowWeekNumbers { get; set; }
+        public bool ShowToday { get; set; } = true;
+        public bool ShowMonthHeaders { get; set; } = true;
+        /// <summary>The calendar's views (kept; the stand-in's drop-down is a plain date picker).</summary>
+        public DevExpress.XtraEditors.VistaCalendarViewStyle VistaCalendarViewStyle { get; set; }
+        public DevExpress.XtraEditors.VistaCalendarInitialViewStyle VistaCalendarInitialViewStyle { get; set; }
         public DevExpress.Utils.DefaultBoolean CalendarTimeEditing { get; set; }
         public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
         public CalendarView CalendarView { get; set; }

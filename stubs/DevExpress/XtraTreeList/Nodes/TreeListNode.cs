@@ -28,6 +28,8 @@ namespace DevExpress.XtraTreeList.Nodes
         public TreeListNode ParentNode { get; internal set; }
         public TreeListNodes OwnerNodes { get { return ParentNode == null ? TreeList?.Nodes : ParentNode.Nodes; } }
         public object Tag { get; set; }
+        public int ImageIndex { get; set; } = -1;
+        public int SelectImageIndex { get; set; } = -1;
         public int Level { get { return ParentNode == null ? 0 : ParentNode.Level + 1; } }
         public bool HasChildren { get { return hasChildren || Nodes.Count > 0; } set { hasChildren = value; } }
         public bool Visible { get; set; } = true;

@@ -13,6 +13,8 @@ namespace DevExpress.XtraGrid.Views.Base
         int lockUpdate;
 
         public GridControl GridControl { get; set; }
+        /// <summary>Shows the data source's rows again (the column views refresh their grid).</summary>
+        public virtual void RefreshData() { }
         public string Name { get; set; } = "";
         public object Tag { get; set; }
         public string ViewCaption { get; set; } = "";

@@ -339,7 +339,7 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Whether the view's cells can be edited (OptionsBehavior.Editable of a grid view).</summary>
         public virtual bool Editable { get { return true; } }
         /// <summary>Redraws the rows from the data source.</summary>
-        public void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
+        public override void RefreshData() { if (GridControl != null) GridControl.RefreshData(); }
         public void BeginDataUpdate() { BeginUpdate(); }
         public void EndDataUpdate() { EndUpdate(); RefreshData(); }
         public void RefreshRow(int rowHandle) { RefreshData(); }

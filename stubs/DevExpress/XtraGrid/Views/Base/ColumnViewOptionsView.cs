@@ -4,5 +4,6 @@ namespace DevExpress.XtraGrid.Views.Base
     public class ColumnViewOptionsView
     {
         public ShowFilterPanelMode ShowFilterPanelMode { get; set; }
+        public DevExpress.XtraEditors.FilterCriteriaDisplayStyle FilterCriteriaDisplayStyle { get; set; }
     }
 }

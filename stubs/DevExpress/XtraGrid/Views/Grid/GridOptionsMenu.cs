@@ -5,6 +5,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool ShowAutoFilterRowItem { get; set; } = true;
         public bool ShowSplitItem { get; set; } = true;
+        public bool ShowConditionalFormattingItem { get; set; }
         public bool EnableGroupRowMenu { get; set; } = true;
         public bool EnableColumnMenu { get; set; } = true;
         public bool EnableFooterMenu { get; set; } = true;

@@ -56,6 +56,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         }
 
         // Selection: without multi-select the focused row is the selection.
+        public bool IsRowSelected(int rowHandle) { return System.Array.IndexOf(GetSelectedRows(), rowHandle) >= 0; }
+        /// <summary>Group rows have negative handles; the stand-in shows no groups.</summary>
+        public bool IsGroupRow(int rowHandle) { return rowHandle < 0 && rowHandle != DevExpress.XtraGrid.GridControl.InvalidRowHandle && rowHandle != DevExpress.XtraGrid.GridControl.NewItemRowHandle; }
         /// <summary>The selected rows; without multi-select the focused row.</summary>
         public override int[] GetSelectedRows()
         {
