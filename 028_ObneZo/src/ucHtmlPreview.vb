@@ -513,11 +513,11 @@ Partial Public Class ucHtmlPreview
                 Else
                     ' The stored procedure is also given the current user and ACL ids along with
                     ' the record and node tag.
-                    Dim ds = C_Data.DataSet("midetor_HTML_PREVIEW_DATASOURCE_SEL",
-                                     ParBindInt32("pID", pIdItem),
-                                     ParBindInt32("pID_USERS", ID_User),
-                                     ParBindInt32("pID_ACL", ID_ACL),
-                                     ParBindNVarCh("pNODE_TAG", 50, pNodeTag))
+                    Dim ds = C_Data.DataSet("midetor_HTML_PREVIEW_DATASOURCE_SEL", {
+                                     C_Data.ParBindInt32("pID", pIdItem),
+                                     C_Data.ParBindInt32("pID_USERS", ID_User),
+                                     C_Data.ParBindInt32("pID_ACL", ID_ACL),
+                                     C_Data.ParBindNVarCh("pNODE_TAG", 50, pNodeTag)})
                     strHtml = generateHTML(ds)
                 End If
         End Select

@@ -42,6 +42,10 @@ Namespace GenDataPreview
         List = 3
         Table = 4
         CustomSQL = 5
+        ''' <summary>Kinds the main window's preview (028 ucHtmlPreview) names: a head of fields, a list of fields, an empty spacer.</summary>
+        Header = 6
+        FieldList = 7
+        Spacer = 8
     End Enum
 
 End Namespace
