@@ -454,6 +454,21 @@ Public MustInherit Class CockpitModule
         Return 0
     End Function
 
+    ''' <summary>
+    ''' Written from its caller (F_Main_Ribb's add-on actions on a cockpit node): the IDs of the selected rows of a
+    ''' grid tile, comma-separated; other tiles have none.
+    ''' </summary>
+    Public Function GetSelectedIDs() As String
+        If Not IsGrid Then Return ""
+        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = CType(Me, ucCockpitGrid).gcData.MainView
+        Return String.Join(",", gv.GetSelectedRows().Where(Function(h) h >= 0).Select(Function(h) Convert.ToString(gv.GetRowCellValue(h, "ID"))))
+    End Function
+
+    ''' <summary>Reloads the tile after an add-on action ran (F_Main_Ribb).</summary>
+    Public Sub aaf()
+        RefreshData()
+    End Sub
+
     Public Function GetDataSource() As DataTable
 
         Dim dts As DataTable = New DataTable()

@@ -71,7 +71,7 @@ Partial Public Class F_Main_Ribb
             End If
 
 
-            MainFrom = C_Gen.GetFrom(TypGen(tlSelNodeKey), 351, MainFrom)
+            MainFrom = C_Gen.GetFrom(C_Gen.TypGen(tlSelNodeKey), 351, MainFrom)
             ' " AND " is added only when a condition already exists.
             MainWhere = MainWhere & IIf(MainWhere = "", "", " AND ") &
                     " ( ADR_ARB_LOHN.DATUM_AUSTRITT IS NULL OR " &
@@ -116,7 +116,7 @@ Partial Public Class F_Main_Ribb
                 FRM.Close()
             Next
         Catch ex As Exception
-            ucMssgBox(ex.Message.ToString, ucMssgBoxTyp.Info_ok, "", "")
+            C_MssgBox.ucMssgBox(ex.Message.ToString, ucMssgBoxTyp.Info_ok, "", "")
         End Try
 
     End Sub

@@ -266,7 +266,7 @@ Partial Public Class F_Main_Ribb
         If e Is Nothing Or Not c_License Or Not enableAccessAction Then
             tvTYPE = "" 'Wenn keine Lizenz oder Zugriffsrechte im Pfad, kein Aktionen-Menü
         Else
-            tvTYPE = tvNode_TypLV(CStr(e.Node.Tag)) 'TvNodeTyp LV/DBL/Leer/CUSTOMNODE
+            tvTYPE = C_Main_TreeView.tvNode_TypLV(CStr(e.Node.Tag)) 'TvNodeTyp LV/DBL/Leer/CUSTOMNODE
         End If
 
         rpgErweiterteVerzFunktionen.Visible = (tvTYPE = "LV")
@@ -854,5 +854,10 @@ C_Data.Table("SELECT ID FROM EINST_COCKPIT WHERE TYPE = 'TABLE' AND NODE_TAG ='"
 
     End Sub
 
+
+    ''' <summary>Written from its caller (the add-on actions of a list node): reloads the list after an add-on ran.</summary>
+    Private Sub aaf()
+        RefreshListView()
+    End Sub
 
 End Class

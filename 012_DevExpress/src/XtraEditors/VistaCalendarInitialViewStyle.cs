@@ -8,6 +8,9 @@ namespace DevExpress.XtraEditors {
         YearView = VistaCalendarViewStyle.YearView,
         QuarterView = VistaCalendarViewStyle.QuarterView,
         YearsLordeNor = VistaCalendarViewStyle.YearsLordeNor,
+#if DX_STANDIN
+        YearsView = VistaCalendarViewStyle.YearsLordeNor,
+#endif
         CenturyView = VistaCalendarViewStyle.CenturyView
     }
 }

@@ -7,7 +7,12 @@ namespace DevExpress.XtraBars
     {
         public BarAndDockingController() { }
         public BarAndDockingController(IContainer container) { container?.Add(this); }
-        public string PaintStyleName { get; set; } = "";
+        public string PaintStyleName { get => _paintStyleName; set { _paintStyleName = value; Changed?.Invoke(this, System.EventArgs.Empty); } }
+        string _paintStyleName = "";
+        /// <summary>Raised when the paint style changes.</summary>
+        public event System.EventHandler Changed;
+        /// <summary>Appearances of the bars (kept, not drawn).</summary>
+        public BarManagerAppearances AppearancesBar { get; } = new BarManagerAppearances();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarManagerProperties PropertiesBar { get; } = new BarManagerProperties();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]

@@ -10,6 +10,8 @@ namespace DevExpress.XtraBars.Ribbon
     {
         public RibbonBarManager(RibbonControl ribbon) { Ribbon = ribbon; }
         public RibbonControl Ribbon { get; }
+        /// <summary>The ribbon's controller (made when the ribbon has none).</summary>
+        public BarAndDockingController GetController() { return Ribbon.GetController(); }
         /// <summary>Every bar item of the ribbon (the ribbon's Items).</summary>
         public RibbonBarItems Items { get { return Ribbon.Items; } }
         /// <summary>The link under the mouse; none is tracked.</summary>

@@ -18,6 +18,8 @@ namespace DevExpress.XtraBars.Ribbon
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ApplicationButtonImageOptions { get; } = new ImageOptions();
         public BarAndDockingController Controller { get; set; }
+        /// <summary>The controller set, else one made for this ribbon.</summary>
+        public BarAndDockingController GetController() { return Controller ?? (Controller = new BarAndDockingController()); }
         public BarItem ExpandCollapseItem { get; } = new BarButtonItem();
         public BarItem SearchEditItem { get; } = new BarButtonItem();
         public RibbonStatusBar StatusBar { get; set; }
