@@ -242,4 +242,10 @@ Public Enum ucMssgBoxTyp
     ucMB_Sicher = Sicher
     tcYesNoCancel = SicherAbrech
     YESNOCANC = SicherAbrech
+    ''' <summary>
+    ''' Names the main window (028 F_Main_Ribb) passes: error (arrow, exclamation) and info boxes.
+    ''' </summary>
+    vbExclamation = Fehler
+    Pfeil = Fehler
+    ucMssgBoxOK = Info
 End Enum
