@@ -86,6 +86,11 @@ Public Class C_Optionen
 
     End Sub
 
+    ''' <summary>A yes/no option, stored as the number 1 or 0 (read back with GetNumber(...) = 1).</summary>
+    Public Shared Sub SetBoolResource(ByVal strTextProperty As String, ByVal Value As Boolean)
+        SetNumber(strTextProperty, If(Value, 1, 0))
+    End Sub
+
     ''' <summary>
     ''' This returns the DateSerial default when the value is NULL or the read fails. Unlike GetText
     ''' and GetNumber, a failure also shows an error dialog.

@@ -18,7 +18,7 @@ Public Class C_AI_Dal
         Return Fill(pSQL, Nothing, pTimeoutSeconds, 0, True)
     End Function
 
-    Public Shared Function QueryTable(ByVal pSQL As String, ByVal pParameter As SqlParameter()) As Data.DataTable
+    Public Shared Function QueryTable(ByVal pSQL As String, ByVal ParamArray pParameter As SqlParameter()) As Data.DataTable
         Return Fill(pSQL, pParameter, 0, 0, True)
     End Function
 
@@ -34,7 +34,7 @@ Public Class C_AI_Dal
     ' Execute(non-Query) ohne Rollback
     '  Schreibende Operations
     '===========================================================================
-    Public Shared Sub ExecuteSQL(ByVal pSQL As String, ByVal pParameter As SqlParameter())
+    Public Shared Sub ExecuteSQL(ByVal pSQL As String, ByVal ParamArray pParameter As SqlParameter())
         Using lConn As New SqlConnection(ConnectionString)
             Using lCmd As New SqlCommand(pSQL, lConn)
                 lCmd.CommandType = Data.CommandType.Text

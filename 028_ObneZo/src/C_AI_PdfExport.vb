@@ -33,10 +33,10 @@ Public Class C_AI_PdfExport
     Using _server As New RichEditDocumentServer()
       Using _ms As New MemoryStream(System.Text.Encoding.UTF8.GetBytes(_html))
         If _resDir = "" Then
-          _server.LoadDocument(_ms, DocumentFormat.Html)
+          _server.LoadDocument(_ms, DevExpress.XtraRichEdit.DocumentFormat.Html)
         Else
           ' The directory is the base path that the relative img src in the HTML resolves against.
-          _server.LoadDocument(_ms, DocumentFormat.Html, _resDir)
+          _server.LoadDocument(_ms, DevExpress.XtraRichEdit.DocumentFormat.Html, _resDir)
         End If
       End Using
       _server.ExportToPdf(pFilePath)

@@ -56,7 +56,7 @@ Partial Public Class F_AI_AnalyzeData
         ' localised text.
         C_Loc.LoadFormStrings(Me)
 
-        C_FormAction.InitCustomActionMenu(Me)
+        Call New C_FormAction(Me).InitCustomActionMenu()
 
         ' The provider name is appended to the localised title, giving "<title>   -   <provider>".
         Text = Text & "   -   " & WfpAI_Service.AIConfig.Instance.GetProviderDisplayName()

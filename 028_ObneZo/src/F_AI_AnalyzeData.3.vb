@@ -15,7 +15,7 @@ Partial Public Class F_AI_AnalyzeData
             WfpAI_Service.AIConfig.Instance.LoadFromDatabase()
 
             Dim validation = WfpAI_Service.AIConfig.Instance.Validate()
-            If Not validation.IsValid Then
+            If Not validation.valid Then
                 XtraMessageBox.Show(validation.ErrorMessage, "Konfigurationsfehler",
                                    MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
@@ -29,11 +29,11 @@ Partial Public Class F_AI_AnalyzeData
 
             Dim result = Await service.TestConnectionAsync()
 
-            If result.IsValid Then
-                XtraMessageBox.Show(result.Message, "Erfolg",
+            If result.Success Then
+                XtraMessageBox.Show(result.ErrorMessage, "Erfolg",
                                    MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
-                XtraMessageBox.Show(result.Message, "Fehler",
+                XtraMessageBox.Show(result.ErrorMessage, "Fehler",
                                    MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 

@@ -10,6 +10,12 @@ namespace DevExpress.XtraEditors {
         /// <summary>Text selection is the renderer's part: nothing is selected.</summary>
         public string SelectedText { get { return ""; } }
         public event System.EventHandler SelectedTextChanged;
+        /// <summary>The size the template's text needs at the control's width.</summary>
+        public System.Drawing.Size GetContentSize() {
+            string text = System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(HtmlTemplate.Template ?? "", "<[^>]+>", " "));
+            var size = System.Windows.Forms.TextRenderer.MeasureText(text, Font, new System.Drawing.Size(System.Math.Max(1, ClientSize.Width), 0), System.Windows.Forms.TextFormatFlags.WordBreak);
+            return new System.Drawing.Size(Width, size.Height + Padding.Vertical);
+        }
         /// <summary>A click raises ElementMouseClick with the template's root element (the stand-in knows no nested elements).</summary>
         public event System.EventHandler<DevExpress.Utils.Html.DxHtmlElementMouseEventArgs> ElementMouseClick;
         protected override void OnMouseClick(System.Windows.Forms.MouseEventArgs e) { base.OnMouseClick(e); ElementMouseClick?.Invoke(this, new DevExpress.Utils.Html.DxHtmlElementMouseEventArgs(new DevExpress.Utils.Html.DxHtmlElementBase(""))); }

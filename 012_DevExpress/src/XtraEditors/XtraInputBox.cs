@@ -156,6 +156,12 @@ namespace DevExpress.XtraEditors {
 		public XtraBaseForm Form { get { return form as XtraBaseForm; } }
 		public MessageButtonCollection Buttons { get { return buttons; } }
 	}
+#else
+	// DX_STANDIN: the message box's form as handed to XtraMessageBox.Showing (the button collection needs the vendor's forms).
+	public class XtraMessageShowingArgs : EventArgs {
+		public XtraMessageShowingArgs(XtraForm form) { MessageBoxForm = form; }
+		public XtraForm MessageBoxForm { get; private set; }
+	}
 #endif
 #if !DX_STANDIN
 	public class XtraBaseArgs : Utils.Text.IStringImageProvider, Utils.Text.IStringSvgImageProvider {

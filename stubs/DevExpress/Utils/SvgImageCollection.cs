@@ -24,6 +24,8 @@ namespace DevExpress.Utils
             set { int i = keys.IndexOf(key); if (i < 0) Add(key, value); else images[i] = value; }
         }
         public int IndexOf(SvgImage image) => images.IndexOf(image);
+        public bool ContainsKey(string key) => keys.Contains(key);
+        public void Clear() { keys.Clear(); images.Clear(); }
         public void Add(string key, SvgImage image) { keys.Add(key); images.Add(image); }
         /// <summary>An image of the vendor's image gallery ("image://svgimages/..."), which is not had here: it stays blank.</summary>
         public void Add(string key, string galleryUri) { Add(key, new SvgImage()); }

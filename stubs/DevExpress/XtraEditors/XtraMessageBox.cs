@@ -11,6 +11,8 @@ namespace DevExpress.XtraEditors
     public static class XtraMessageBox
     {
         public static bool AllowHtmlText { get; set; }
+        /// <summary>Raised before a box of the vendor's own form is shown; this plain box (the system's) has no form to hand, so it is not raised.</summary>
+        public static event EventHandler<XtraMessageShowingArgs> Showing { add { } remove { } }
         public static DialogResult Show(string text) => Show(text, "");
         public static DialogResult Show(string text, string caption) => Show(text, caption, MessageBoxButtons.OK);
         public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => Show(text, caption, buttons, MessageBoxIcon.None);

@@ -38,6 +38,8 @@ namespace DevExpress.XtraPdfViewer
             PageCount = dp.Document.Pages.Count;
             Invalidate();
         }
+        /// <summary>Printing is the renderer's part (no PDF renderer here): it needs an open document and sends nothing.</summary>
+        public void Print() { if (DocumentBytes == null) throw new System.InvalidOperationException("No document is open."); }
         public void CloseDocument() { DocumentBytes = null; PageCount = 0; Invalidate(); }
         /// <summary>Writes the open document's bytes to the file.</summary>
         public void SaveDocument(string path) { if (DocumentBytes != null) File.WriteAllBytes(path, DocumentBytes); }

@@ -19,6 +19,8 @@ namespace DevExpress.XtraRichEdit
             html = format == DocumentFormat.Html ? text : null;
             if (format == DocumentFormat.Rtf) RtfText = text; else Text = text;
         }
+        /// <summary>As LoadDocument(stream, format); sourceUri is the base path of the document's relative links (not followed here).</summary>
+        public void LoadDocument(System.IO.Stream stream, DocumentFormat format, string sourceUri) { LoadDocument(stream, format); }
         public void LoadDocument(string fileName) { LoadDocument(fileName, FormatOf(fileName)); }
         /// <summary>Reads the text of a file: RTF as RTF, the paragraphs of a .docx/.odt, other formats as plain text.</summary>
         public void LoadDocument(string fileName, DocumentFormat format)
@@ -67,6 +69,7 @@ namespace DevExpress.XtraRichEdit
         /// <summary>Writes the document's text (the plain part: no PDF is rendered).</summary>
         public void ExportToPdf(System.IO.Stream stream, DevExpress.XtraPrinting.PdfExportOptions options) { SaveDocument(stream, DocumentFormat.PlainText); }
         public void ExportToPdf(System.IO.Stream stream) { SaveDocument(stream, DocumentFormat.PlainText); }
+        public void ExportToPdf(string fileName) { using (var f = System.IO.File.Create(fileName)) ExportToPdf(f); }
         public void Dispose() { Document.Box.Dispose(); }
     }
 }

@@ -5,7 +5,7 @@ namespace DevExpress.XtraEditors.Repository {
         public bool WordWrap { get; set; } = true;
         public bool AcceptsTab { get; set; }
         public bool AcceptsReturn { get; set; } = true;
-        public virtual System.Windows.Forms.ScrollBars ScrollBars { get; set; } = System.Windows.Forms.ScrollBars.Vertical;
+        public override System.Windows.Forms.ScrollBars ScrollBars { get; set; } = System.Windows.Forms.ScrollBars.Vertical;
     }
 }
 #else

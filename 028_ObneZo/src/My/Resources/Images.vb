@@ -2,8 +2,8 @@ Namespace My.Resources
 
     ''' <summary>
     ''' The program's image resources that its files read. The resource file with the program images
-    ''' (NG1, NG, NG_weiß) is not in the repo: NG1 is a plain blank image of the same use (window icon),
-    ''' NG and NG_weiß the system's application icon.
+    ''' (NG1, NG, NG_weiß, signet_LB) is not in the repo: NG1 is a plain blank image of the same use (window icon),
+    ''' NG, NG_weiß and the logo signet_LB the system's application icon.
     ''' </summary>
     Friend Class Images
         Private Shared m_NG1 As System.Drawing.Bitmap
@@ -22,6 +22,12 @@ Namespace My.Resources
         End Property
 
         Friend Shared ReadOnly Property NG_weiß As System.Drawing.Bitmap
+            Get
+                Return NG
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property signet_LB As System.Drawing.Bitmap
             Get
                 Return NG
             End Get

@@ -9,6 +9,7 @@ namespace DevExpress.XtraBars.Ribbon
     public class RibbonQuickAccessToolbar
     {
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        public bool ShowCustomizeItem { get; set; } = true;
 
         public void SaveLayoutToStream(Stream stream)
         {

@@ -28,6 +28,13 @@ namespace DevExpress.XtraEditors.Repository
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
         public bool AllowNullInput { get; set; } = true;
+        private ScrollBars _scrollBars;
+        /// <summary>Passed on to the owning text box.</summary>
+        public virtual ScrollBars ScrollBars
+        {
+            get => _scrollBars;
+            set { _scrollBars = value; if (base.OwnerEdit is TextBox t) t.ScrollBars = value; }
+        }
         public virtual bool UseSystemPasswordChar { get; set; }
         public string NullText { get; set; } = "";
         public string NullValuePrompt { get; set; } = "";

@@ -4,11 +4,9 @@ using System;
 namespace DevExpress.XtraGrid.Views.Items
 {
     /// <summary>Asks for the HTML template of a row's item.</summary>
-    public class QueryItemTemplateEventArgs : EventArgs
+    public class QueryItemTemplateEventArgs : ItemsViewRowEventArgs
     {
-        public QueryItemTemplateEventArgs(int rowHandle, object row, DevExpress.Utils.Html.HtmlTemplate template) { RowHandle = rowHandle; Row = row; Template = template; }
-        public int RowHandle { get; }
-        public object Row { get; }
+        public QueryItemTemplateEventArgs(int rowHandle, object row, DevExpress.Utils.Html.HtmlTemplate template) : base(rowHandle, row) { Template = template; }
         public DevExpress.Utils.Html.HtmlTemplate Template { get; }
     }
 }
