@@ -235,7 +235,7 @@ Public Class C_AI_AdrSearch
             ' Nothing.
             If lUri.Scheme <> Uri.UriSchemeHttp AndAlso lUri.Scheme <> Uri.UriSchemeHttps Then Return Nothing
 
-            Dim lBytes As Byte() = Await LogoHttpClient.GetByteArrayAsync(lUri, ct)
+            Dim lBytes As Byte() = Await (Await LogoHttpClient.GetAsync(lUri, ct)).EnsureSuccessStatusCode().Content.ReadAsByteArrayAsync()
             If lBytes Is Nothing OrElse lBytes.Length = 0 OrElse lBytes.Length > LOGO_MAX_BYTES Then
                 Return Nothing
             End If

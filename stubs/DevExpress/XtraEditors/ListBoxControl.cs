@@ -22,6 +22,7 @@ namespace DevExpress.XtraEditors
         public SortOrder SortOrder { get; set; }
         public void UnSelectAll() { ClearSelected(); }
         public void MakeItemVisible(int index) { if (index >= 0 && index < Items.Count) TopIndex = index; }
+        public int ItemCount => Items.Count;
         public int FindItem(int startIndex, bool upDown, System.Predicate<object> match) { for (int i = System.Math.Max(0, startIndex); i < Items.Count; i++) if (match(Items[i])) return i; return -1; }
         public void BeginInit() { }
         public void EndInit() { }
