@@ -204,4 +204,13 @@ Public Enum ucMssgBoxTyp
     MsgBoxInfo = Info
     msB_YesNoCancel = SicherAbrech
     Ja_Nein_Abbrechen = SicherAbrech
+    ''' <summary>
+    ''' Names the machine book, OBRINO, CSV export and GTO forms pass.
+    ''' </summary>
+    Mssg_Error = Fehler
+    Mssg_Warning = Fehler
+    Error_Message = Fehler
+    Warning_2Button = Sicher
+    PromoteInformation = Info
+    Inform = Info
 End Enum

@@ -19,4 +19,11 @@ Public Module C_FormHelp
         Return LanviVo.C_MssgBox.Meldung("SI-GL-22", LanviVo.ucMssgBoxTyp.SicherAbrech, "", "")
     End Function
 
+    ''' <summary>
+    ''' Shows the message of the given code as a Yes/No/Cancel question (F_A_T_KLR_LOHNARTEN's close asks SI-GL-22).
+    ''' </summary>
+    Public Function MsgBoxMeldung(ByVal pCode As String) As MsgBoxResult
+        Return LanviVo.C_MssgBox.Meldung(pCode, LanviVo.ucMssgBoxTyp.SicherAbrech, "", "")
+    End Function
+
 End Module

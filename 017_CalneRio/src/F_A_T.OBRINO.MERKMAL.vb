@@ -4,6 +4,7 @@ Imports JalviVia
 Imports MidetorLocCore
 Imports JalviVia.C_Layout
 Imports LanviVo.C_Comm
+Imports LanviVo.C_Position
 Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_OBRINO_MERKMAL

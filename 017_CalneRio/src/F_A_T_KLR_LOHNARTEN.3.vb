@@ -5,6 +5,7 @@ Imports DorlaVex
 Imports DorlaVex.C_Data
 Imports LanviVo.C_Comm
 Imports LanviVo.C_Layout
+Imports LanviVo.C_Position
 
 Partial Public Class F_A_T_KLR_LOHNARTEN
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -253,7 +254,7 @@ Partial Public Class F_A_T_KLR_LOHNARTEN
         If bbiClose.Enabled = False Then
             Dim f As New F_Waren_Suchen
             Dim sID_WARENKATALOG As String = uchWarenkatalog.ValueID
-            If f.Run(False, "0" & uchACL.ValueID, sID_WARENKATALOG) Then
+            If f.Run(False, "0" & uchACL.ValueID, sID_WARENKATALOG, 0) Then
                 If sID_WARENKATALOG <> "" Then
                     Dim dtTEMP As DataTable
                     Dim drTEMP As DataRow

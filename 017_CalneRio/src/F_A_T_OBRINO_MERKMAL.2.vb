@@ -11,6 +11,9 @@ Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
 Imports LanviVo.C_Layout
+Imports LanviVo.C_Position
+Imports JalviVia.C_Layout
+Imports JalviVia.C_PrintXtra
 
 Partial Public Class F_A_T_OBRINO_MERKMAL
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -298,7 +298,7 @@ Partial Public Class F_KLR_SollStunden
             If intTagNr <> 0 AndAlso intMonatNr <> 0 AndAlso IsHoliday(intMonatNr, intTagNr) = True Then
                 ' Value holds the day and ValueTag the month. Holiday cells show the holiday's
                 ' short name instead of hours.
-                Dim findHoliday As MyList = listHoliday.Where(Function(x) x.Value = intTagNr AndAlso x.ValueTag = intMonatNr).FirstOrDefault
+                Dim findHoliday As MyList = listHoliday.Where(Function(x) x.ID = intTagNr AndAlso x.Tag = intMonatNr).FirstOrDefault
                 If findHoliday IsNot Nothing Then
                     e.DisplayText = findHoliday.Name
                 End If
@@ -366,7 +366,7 @@ Partial Public Class F_KLR_SollStunden
         If listWeekend.Count = 0 Then
             Return False
         End If
-        Return listWeekend.Where(Function(x) x.Value = intDay AndAlso x.ValueTag = intMonth).Any
+        Return listWeekend.Where(Function(x) x.ID = intDay AndAlso x.Tag = intMonth).Any
     End Function
 
     Private Function IsHoliday(intMonth As Integer, intDay As Integer) As Boolean
@@ -374,7 +374,7 @@ Partial Public Class F_KLR_SollStunden
         If listHoliday.Count = 0 Then
             Return False
         End If
-        Return listHoliday.Where(Function(x) x.Value = intDay AndAlso x.ValueTag = intMonth).Any
+        Return listHoliday.Where(Function(x) x.ID = intDay AndAlso x.Tag = intMonth).Any
     End Function
 
     ''' <summary>
@@ -533,6 +533,21 @@ Partial Public Class F_KLR_SollStunden
         uchACLOrg.ValueLong = ""
         SetTabCaption()
         uchACLOrg.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Shown handler Run adds when no header is given: starts a new entry.
+    ''' </summary>
+    Private Sub nm(sender As Object, e As EventArgs)
+        RemoveHandler Me.Shown, AddressOf nm
+        If bbiNeu.Enabled Then bbiNeu.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Ctrl on the year field, while editing, puts in the current year.
+    ''' </summary>
+    Private Sub ucnJahr_ValuePressCtrl() Handles ucnJahr.ValuePressCtrl
+        If bbiSpeichern.Enabled Then ucnJahr.Value = CStr(Now.Year)
     End Sub
 
 End Class

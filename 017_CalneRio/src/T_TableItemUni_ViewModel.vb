@@ -165,11 +165,11 @@ Public Class T_TableItemUni_ViewModel
         Return IsEditMode
     End Function
     Private Sub EnableButtons()
-        RaiseCanExecuteChanged(Function(x) x.SaveData())
-        RaiseCanExecuteChanged(Function(x) x.DeleteData())
-        RaiseCanExecuteChanged(Function(x) x.EditData())
-        RaiseCanExecuteChanged(Function(x) x.CreateData())
-        RaiseCanExecuteChanged(Function(x) x.CancelEdit())
+        RaiseCanExecuteChanged(Sub(x) x.SaveData())
+        RaiseCanExecuteChanged(Sub(x) x.DeleteData())
+        RaiseCanExecuteChanged(Sub(x) x.EditData())
+        RaiseCanExecuteChanged(Sub(x) x.CreateData())
+        RaiseCanExecuteChanged(Sub(x) x.CancelEdit())
     End Sub
     Public Function GetTableMetaData() As T_TableMetadata
         Return clRepository.TableMetaData

@@ -15,4 +15,13 @@ Public Class ValueDataHelp
         Value = pValue
         ValueLong = pValueLong
     End Sub
+
+    ''' <summary>
+    ''' Empties the value: key, short and long text (the view models clear a picked help value with it).
+    ''' </summary>
+    Public Sub Clear()
+        ValueID = ""
+        Value = ""
+        ValueLong = ""
+    End Sub
 End Class

@@ -10,6 +10,8 @@ namespace DevExpress.XtraBars
         /// <summary>The popup menu shown under the button; kept, a click raises ItemClick.</summary>
         public PopupMenu DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }
+        /// <summary>No radial menu is shown by the stand-in; the setting is kept.</summary>
+        public bool CloseRadialMenuOnItemClick { get; set; } = true;
         /// <summary>The pressed state of a check-style button.</summary>
         public bool Down { get { return down; } set { if (down == value) return; down = value; DownChanged?.Invoke(this, new ItemClickEventArgs(this, null)); } }
         bool down;

@@ -10,5 +10,6 @@ namespace DevExpress.XtraTreeList.Columns
         public bool AllowSize { get; set; } = true;
         public bool ReadOnly { get; set; }
         public bool ShowInCustomizationForm { get; set; } = true;
+        public bool AllowMoveToCustomizationForm { get; set; } = true;
     }
 }

@@ -12,6 +12,8 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
         public bool Visible { get; set; } = true;
         public int Width { get; set; } = 75;
         public object Tag { get; set; }
+        /// <summary>Whether the band stays at a side when scrolled; kept, not drawn.</summary>
+        public DevExpress.XtraGrid.Columns.FixedStyle Fixed { get; set; }
         public DevExpress.Utils.AppearanceObject AppearanceHeader { get; } = new DevExpress.Utils.AppearanceObject();
         public GridBandCollection Children { get; } = new GridBandCollection();
         /// <summary>The columns whose OwnerBand this band is.</summary>

@@ -77,6 +77,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }
         public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }
+        public void SetFocusedValue(object value) { if (FocusedColumn != null) SetFocusedRowCellValue(FocusedColumn, value); }
         public void SetFocusedRowCellValue(string fieldName, object value) { SetRowCellValue(FocusedRowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         /// <summary>The handle of the first row whose field equals the value (compared as text), or GridControl.InvalidRowHandle.</summary>
         public int LocateByValue(string fieldName, object value)

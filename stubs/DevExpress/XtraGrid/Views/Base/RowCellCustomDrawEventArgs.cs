@@ -14,5 +14,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public int RowHandle { get; }
         public GridColumn Column { get; }
         public bool Handled { get; set; }
+        /// <summary>The cell's value and the text shown for it; kept as set.</summary>
+        public object CellValue { get; set; }
+        public string DisplayText { get; set; }
     }
 }
