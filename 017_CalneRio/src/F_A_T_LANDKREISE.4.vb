@@ -91,4 +91,33 @@ Partial Public Class F_A_T_LANDKREISE
         ' MousePosition is in screen coordinates, so the menu opens at the cursor.
         pmExport.ShowPopup(MousePosition)
     End Sub
+    ''' <summary>
+    ''' Handlers InitializeBindings joins to the context and the commands: an empty database value binds as
+    ''' Nothing, a binding error is shown, New focuses the ID and Edit the number, Save is checked before and
+    ''' closed after.
+    ''' </summary>
+    Private Sub BindingConvert(sender As Object, e As DevExpress.Utils.MVVM.BindingConvertEventArgs)
+        If IsDBNull(e.Value) Then e.Value = Nothing
+    End Sub
+
+    Private Sub BindingError(sender As Object, e As DevExpress.Utils.MVVM.BindingErrorEventArgs)
+        C_MssgBox.ucMssgBox(e.Exception.Message, ucMssgBoxTyp.Fehler, "", "")
+    End Sub
+
+    Private Sub EditFristCellAfterCreateDataID()
+        ucnTabelleID.Focus()
+    End Sub
+
+    Private Sub EditFirstCellAfterAllTEdits()
+        uctTabelleNummer.Focus()
+    End Sub
+
+    Private Sub CheckDataBeforeSave()
+        OnValid()
+    End Sub
+
+    Private Sub EndSaveDataAfterSave()
+        AfterSave()
+    End Sub
+
 End Class

@@ -60,7 +60,7 @@ Public Class F_Selection_SelForm
                 End If
 
             Case "FieldChooser"
-                C_Gen.ComboTypFill(_tvTag, lvSelection, "")
+                C_GenOld.ComboTypFill(_tvTag, lvSelection, "")
                 Dim i As Integer
                 For i = 0 To lvSelection.Items.Count - 1
                     lvSelection.Items(i).StateImageIndex = 0
