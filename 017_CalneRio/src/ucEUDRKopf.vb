@@ -55,7 +55,7 @@ Public Class ucEUDRKopf
         tmpNewID = 0
 
         Dim szSQL = "wfp_EUDR_KOPF_SEL"
-        Dim pars() As System.Data.SqlClient.SqlParameter = {
+        Dim pars() As Microsoft.Data.SqlClient.SqlParameter = {
             DorlaVex.C_Data.ParBindInt32("pID_ITEM", IdKopf),
             DorlaVex.C_Data.ParBindNVarCh("pTYP", 50, "EUDR")}
         Dim dt = DorlaVex.C_Data.Table(szSQL, pars)
@@ -195,7 +195,7 @@ Public Class ucEUDRKopf
         For idx = 0 To gvProdukt.RowCount - 1
             Dim rowHandleProdukt = gvProdukt.GetRowHandle(idx)
             If Not gvProdukt.GetDataRow(rowHandleProdukt) Is Nothing Then
-                Dim validDataRowProdukt = ValidDataRowProdukt(rowHandleProdukt)
+                Dim validDataRowProdukt As Boolean = Me.ValidDataRowProdukt(rowHandleProdukt)
                 Dim idProdukt As Decimal = CalbeTra.c_format.to_decimal(gvProdukt.GetDataRow(rowHandleProdukt)("ID").ToString)
                 gvProdukt.FocusedRowHandle = rowHandleProdukt
                 If Not validDataRowProdukt Then
@@ -283,8 +283,7 @@ Public Class ucEUDRKopf
         LanviVo.C_Comm.uchSQL(uchNationenEintrit, "SELECT T_NATIONEN.ID,T_NATIONEN.KURZ_NATIO,T_NATIONEN.LANG FROM T_NATIONEN WHERE T_NATIONEN.UNZULASSIG=0 ORDER BY T_NATIONEN.LDNR")
         LanviVo.C_Comm.uchSQL(uchAktivitat, "SELECT T_ACTIVITY_TYPE.ID,T_ACTIVITY_TYPE.KURZ,T_ACTIVITY_TYPE.LANG , ISNULL(T_ACTIVITY_TYPE.STANDART,0) _STANDART FROM T_ACTIVITY_TYPE WHERE T_ACTIVITY_TYPE.UNZULASSIG=0 ORDER BY T_ACTIVITY_TYPE.LDNR")
 
-        Dim UniLoad As New C_Uni
-        LanviVo.C_Comm.uchSQL(uchAclOrg, UniLoad.SQL_ACL_USER_ALL)
+        LanviVo.C_Comm.uchSQL(uchAclOrg, C_Uni.SQL_ACL_USER_ALL)
 
     End Sub
 
