@@ -136,7 +136,7 @@ Partial Public Class F_EUDR
     ''' Value True means browse mode and False means editing. Save and cancel are offered only
     ''' while editing.
     ''' </summary>
-    Private Sub EnableButtons(Value As Boolean)
+    Private Sub EnableButtons(Optional Value As Boolean = True)
         ucEudrKopf.EnableButtons(Value)
         ' Editing is allowed only in browse mode and only while the record is not locked.
         bbiBearbeiten.Enabled = Value And bciGesperrt.Checked = False
@@ -215,4 +215,10 @@ Partial Public Class F_EUDR
     End Sub
 
 #End Region
+    ''' <summary>
+    ''' After a custom add-on has run, the header is reloaded (as F_EUDREdit's mk).
+    ''' </summary>
+    Private Sub mg(ByVal AddonID As Integer)
+        RefreshData()
+    End Sub
 End Class

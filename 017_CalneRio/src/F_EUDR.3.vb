@@ -12,6 +12,7 @@ Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_EUDR
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -153,7 +154,7 @@ Partial Public Class F_EUDR
         ucMap.IsTooltipVisible = C_Map.GetTooltipVisibility()
 
         ' These handlers are added on every call, so this method runs once per form.
-        AddHandler ucMap.Map_TooltipVisibilityChanged, Sub() SetTooltipVisibility(ucMap.IsTooltipVisible)
+        AddHandler ucMap.Map_TooltipVisibilityChanged, Sub() C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
         AddHandler ucMap.Map_ProviderChanged, AddressOf C_Map.SetUserMapProvider
     End Sub
 
@@ -240,7 +241,7 @@ Partial Public Class F_EUDR
             ExecuteCustomAddon("EDIT")
             EnableButtons(False)
 
-            ucEudrKopf.ActionEdit()
+            ucEudrKopf.ActionEdit(False)
 
         End If
     End Sub
@@ -416,7 +417,7 @@ Partial Public Class F_EUDR
         If e.Item.Tag IsNot Nothing AndAlso (File.Exists(CStr(e.Item.Tag))) Then
             rp = C_EUDR.GenerateReport(IdKopf, e.Item.Tag)
         ElseIf e.Item.Name = bbiReportPreview.Name Then
-            rp = C_EUDR.GenerateReport(IdKopf)
+            rp = C_EUDR.GenerateReport(IdKopf, "")
         Else
             rp = C_EUDR.GenerateReport(IdKopf, e.Item.Tag.ToString)
         End If

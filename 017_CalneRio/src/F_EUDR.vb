@@ -98,7 +98,7 @@ Partial Public Class F_EUDR
     ''' This is a field initializer, so it runs once per form instance during construction, before
     ''' InitializeComponent. It must not touch any control, and IdKopf is still 0 at that point.
     ''' </summary>
-    Dim ColString As Collection = LoadColString(0, "4618,4455,4619,4620,4997,4621,4622,4623,4624,1419", "")
+    Dim ColString As Collection = C_Loc.LoadColString(0, "4618,4455,4619,4620,4997,4621,4622,4623,4624,1419", "")
 
     ''' <summary>
     ''' InitializeComponent has to run before anything else here. Until it does, every Friend
