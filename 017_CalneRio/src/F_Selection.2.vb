@@ -200,7 +200,7 @@ Partial Public Class F_Selection
     ''' Insert der erlaubten Bedingungen
     ''' </summary>
     Private Sub cbeFeldauswahl_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbeFeldauswahl.SelectedIndexChanged
-        Dim cbicOperators As ComboBoxItemCollection
+        Dim cbicOperators
         Dim strKindField As String
         Const cStr2 = "numeric", cStr3 = "date", cStr4 = "datetime"
 

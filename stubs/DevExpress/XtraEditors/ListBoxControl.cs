@@ -23,6 +23,8 @@ namespace DevExpress.XtraEditors
         public void UnSelectAll() { ClearSelected(); }
         public void MakeItemVisible(int index) { if (index >= 0 && index < Items.Count) TopIndex = index; }
         public int FindItem(int startIndex, bool upDown, System.Predicate<object> match) { for (int i = System.Math.Max(0, startIndex); i < Items.Count; i++) if (match(Items[i])) return i; return -1; }
+        /// <summary>The index of the item at a client point, or -1.</summary>
+        public int FindItem(System.Drawing.Point point) { int i = IndexFromPoint(point); return i == ListBox.NoMatches ? -1 : i; }
         public void BeginInit() { }
         public void EndInit() { }
         /// <summary>The value (ValueMember) of the item at the index.</summary>

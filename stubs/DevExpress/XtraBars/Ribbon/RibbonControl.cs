@@ -41,6 +41,9 @@ namespace DevExpress.XtraBars.Ribbon
         public ShowPageHeadersMode ShowPageHeadersMode { get; set; }
         public RibbonQuickAccessToolbarLocation ToolbarLocation { get; set; }
         public RibbonQuickAccessToolbar Toolbar { get; } = new RibbonQuickAccessToolbar();
+        /// <summary>The quick access items under their older name (the toolbar's ItemLinks).</summary>
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public BarItemLinkCollection QuickToolbarItemLinks => Toolbar.ItemLinks;
         public DefaultBoolean ShowExpandCollapseButton { get; set; }
         public CommandLayout CommandLayout { get; set; }
         public bool Minimized { get; set; }
