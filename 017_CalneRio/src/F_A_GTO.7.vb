@@ -13,6 +13,9 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports System.Drawing.Imaging
 Imports JalviVia.C_PrintXtra
+Imports CalbeTra.c_format
+Imports LanviVo.C_Optionen
+Imports LanviVo.C_Position
 Imports Microsoft.Data.SqlClient
 Imports GMap.NET.WindowsForms
 Imports GMap.NET
@@ -238,7 +241,7 @@ Partial Public Class F_A_GTO
             Exit Sub
         End If
 
-        If Right(strPath, 1) = "\" Then
+        If Strings.Right(strPath, 1) = "\" Then
             strPath = strPath.Substring(0, strPath.Length - 1)
         End If
 
@@ -381,7 +384,7 @@ Partial Public Class F_A_GTO
                         CheckFileSize = True
                     End If
                 Catch ex As Exception
-                    ucMssgBox(strFilePath & vbNewLine & ex.Message, ucMssgBoxTyp.ucmssgboxERROR, "", "")
+                    C_MssgBox.ucMssgBox(strFilePath & vbNewLine & ex.Message, ucMssgBoxTyp.ucmssgboxERROR, "", "")
                 End Try
             End If
         Else

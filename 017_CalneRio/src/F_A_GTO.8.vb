@@ -386,11 +386,11 @@ Partial Public Class F_A_GTO
 
                     Case "HEKTAR"
                         .Columns(i).Caption = ColStringGrid("325")
-                        .Columns(i).gvColumnFormat("0.0000")
+                        C_GridDX.gvColumnFormat(.Columns(i), "0.0000")
 
                     Case "LANGE"
                         .Columns(i).Caption = ColStringGrid("3396")
-                        .Columns(i).gvColumnFormat("0.0")
+                        C_GridDX.gvColumnFormat(.Columns(i), "0.0")
 
                     Case Else ' Spalte unsichtbar , sofern sie nicht bearbeitet wird
                         .Columns(i).Visible = False

@@ -42,7 +42,7 @@ Partial Public Class F_A_GTO_Map
         objAction.CustomRibbonAction("GTO_DATA", AddressOf GetSelectedIDs)
 
 
-        If Not LoadFormDX(Me, Name & "_" & TableName, gcData) Then gvData.BestFitColumns()
+        If Not LoadFormDX(Me, Name & "_" & TableName, {gcData}) Then gvData.BestFitColumns()
 
         ' Captions come from lFields, so they are applied again after the stored layout has been
         ' loaded.
@@ -214,7 +214,7 @@ Partial Public Class F_A_GTO_Map
         gvData.Tag = True
         RefreshGmap()
     End Sub
-    Private Function ColumnGridCaption(ByRef pGridColumnByRef As GridColumn) As Boolean
+    Private Function ColumnGridCaption(ByVal pGridColumnByRef As GridColumn) As Boolean
         Dim foundField = lFields.FirstOrDefault(Function(fi) fi.Tag = pGridColumnByRef.FieldName)
         If foundField Is Nothing Then
             Return False
@@ -355,7 +355,7 @@ Partial Public Class F_A_GTO_Map
         ' Filters are cleared before the layout is saved, so the next opening starts unfiltered.
         gvData.ClearColumnsFilter()
         gvData.FindFilterText = ""
-        SaveFormDX(Me, Name & "_" & TableName, gcData)
+        SaveFormDX(Me, Name & "_" & TableName, {gcData})
         ' The chosen map provider is stored per user when the form closes.
         C_Data.ExecuteSQL($"UPDATE USERS SET GMAP_PROVIDER ='{MapControl.MapProvider.MapTag}' WHERE ID={ID_User}")
     End Sub

@@ -32,7 +32,7 @@ Partial Public Class F_A_GTO_Map
         MapControl.Position = C_Map.GetDefaultPosition
         MapControl.CanDragMap = True
         ucMap.IsTooltipVisible = C_Map.GetTooltipVisibility
-        AddHandler ucMap.Map_TooltipVisibilityChanged, AddressOf Map_TooltipVisibilityChanged
+        AddHandler ucMap.Map_TooltipVisibilityChanged, AddressOf C_Map.SetTooltipVisibility
     End Sub
 
 #Region "Overlay - MenuItem_Click"

@@ -40,6 +40,8 @@ namespace GMap.NET.WindowsForms
         }
         bool visible;
         public string Id { get; set; }
+        /// <summary>True when the overlay holds no marker, route or polygon.</summary>
+        public bool IsEmpty { get { return Markers.Count == 0 && Routes.Count == 0 && Polygons.Count == 0; } }
         public bool IsVisibile { get { return visible; } set { visible = value; Changed(); } }
         public bool IsHitTestVisible { get; set; } = true;
         public GMapControl Control { get; internal set; }

@@ -13,5 +13,7 @@ namespace DevExpress.XtraGrid.Columns
         public DevExpress.Utils.DefaultBoolean AllowSort { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
         public DevExpress.Utils.DefaultBoolean AllowGroup { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
         public bool ShowCaption { get; set; } = true;
+        /// <summary>Whether a best fit leaves the column's width; kept.</summary>
+        public bool FixedWidth { get; set; }
     }
 }

@@ -80,6 +80,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<CustomMasterRowEventArgs> MasterRowExpanded;
         public event EventHandler<MasterRowCanExpandEventArgs> MasterRowExpanding;
         public event EventHandler HideCustomizationForm;
+        /// <summary>Detail rows are not shown; expanding a data row raises MasterRowExpanded.</summary>
+        public void ExpandMasterRow(int rowHandle) { if (IsValidRowHandle(rowHandle)) MasterRowExpanded?.Invoke(this, new CustomMasterRowEventArgs(rowHandle, 0)); }
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
