@@ -248,4 +248,13 @@ Public Enum ucMssgBoxTyp
     vbExclamation = Fehler
     Pfeil = Fehler
     ucMssgBoxOK = Info
+    ''' <summary>
+    ''' Names the machine book, OBRINO, CSV export and GTO forms pass.
+    ''' </summary>
+    Mssg_Error = Fehler
+    Mssg_Warning = Fehler
+    Error_Message = Fehler
+    Warning_2Button = Sicher
+    PromoteInformation = Info
+    Inform = Info
 End Enum

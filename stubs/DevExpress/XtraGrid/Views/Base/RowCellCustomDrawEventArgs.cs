@@ -16,5 +16,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool Handled { get; set; }
         /// <summary>The cell's appearance for this drawing; the stand-in does not paint it.</summary>
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        /// <summary>The cell's value and the text shown for it; kept as set.</summary>
+        public object CellValue { get; set; }
+        public string DisplayText { get; set; }
     }
 }
