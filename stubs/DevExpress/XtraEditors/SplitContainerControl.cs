@@ -22,7 +22,6 @@ namespace DevExpress.XtraEditors
         public int SplitterPosition { get { return SplitterDistance; } set { if (value > 0) SplitterDistance = value; } }
         /// <summary>The panel that the splitter's collapse button hides; the stand-in draws no such button.</summary>
         public SplitCollapsePanel CollapsePanel { get; set; }
-        public new SplitFixedPanel FixedPanel { get { return (SplitFixedPanel)base.FixedPanel; } set { base.FixedPanel = (System.Windows.Forms.FixedPanel)value; } }
         /// <summary>Which panels show; the other one is collapsed.</summary>
         public SplitPanelVisibility PanelVisibility
         {

@@ -43,8 +43,6 @@ namespace DevExpress.XtraTreeList.Nodes
         }
         public void ExpandAll() { View.ExpandAll(); }
         /// <summary>The node images are not drawn by the stand-in; the indexes are kept.</summary>
-        public int ImageIndex { get; set; } = -1;
-        public int SelectImageIndex { get; set; } = -1;
 
         public bool Selected
         {

@@ -5,7 +5,6 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public DevExpress.XtraEditors.FilterEditorViewMode DefaultFilterEditorView { get; set; }
         public bool AllowFilterEditor { get; set; } = true;
-        public DevExpress.XtraEditors.FilterEditorViewMode DefaultFilterEditorView { get; set; }
         public bool AllowColumnMRUFilterList { get; set; } = true;
         public bool AllowMRUFilterList { get; set; } = true;
     }

@@ -167,8 +167,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int GetChildRowCount(int rowHandle) { return 0; }
         public int GetChildRowHandle(int rowHandle, int childIndex) { return DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
         public void ExpandAllGroups() { }
-        public void ExpandMasterRow(int rowHandle) { }
-        public bool IsRowSelected(int rowHandle) { return GetSelectedRows().Contains(rowHandle); }
         public void SelectAll() { for (int i = 0; i < RowCount; i++) SelectRow(i); }
         public object GetFocusedValue() { return FocusedColumn == null ? null : GetFocusedRowCellValue(FocusedColumn); }
         public bool IsVisible { get { return GridControl != null && GridControl.Visible; } }

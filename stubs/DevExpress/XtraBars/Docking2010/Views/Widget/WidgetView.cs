@@ -25,7 +25,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public StackGroup RootContainer { get; } = new StackGroup();
         /// <summary>Floating documents (the stand-in floats none).</summary>
         public List<BaseDocument> FloatDocuments { get; } = new List<BaseDocument>();
-        public DevExpress.Utils.DefaultBoolean AllowDocumentStateChangeAnimation { get; set; }
         public void BeginUpdate() { }
         public void EndUpdate() { }
         /// <summary>The group documents are docked to: the root container.</summary>
