@@ -31,86 +31,86 @@ Partial Class F_A_T_KAT_ADRESSE
 
         ' Form Items Bindings
         ' Tabelle
-        fluentAPI.SetDxBindingInt(Of T_KAT_ADRESSE_ViewModel)(ucnTabelleID,
+        fluentAPI.SetDxBindingInt(ucnTabelleID,
                                                            Function(x) x.SelectedItem.ID)
         ' These field bindings read through SelectedItem, so the controls show whichever row is
         ' selected in the grid.
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctTabelleNummer, Function(x) x.SelectedItem.NUMMER)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctTabelleKurz, Function(x) x.SelectedItem.Kurz)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctTabelleLang, Function(x) x.SelectedItem.Lang)
-        fluentAPI.SetDxBindingInt(Of T_KAT_ADRESSE_ViewModel)(ucnTabelleLDNR, Function(x) x.SelectedItem.LDNR)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccTabelleStandart,
+        fluentAPI.SetDxBindingText(uctTabelleNummer, Function(x) x.SelectedItem.NUMMER)
+        fluentAPI.SetDxBindingText(uctTabelleKurz, Function(x) x.SelectedItem.Kurz)
+        fluentAPI.SetDxBindingText(uctTabelleLang, Function(x) x.SelectedItem.Lang)
+        fluentAPI.SetDxBindingInt(ucnTabelleLDNR, Function(x) x.SelectedItem.LDNR)
+        fluentAPI.SetDxBindingCheck(uccTabelleStandart,
                                                              Function(x) x.SelectedItem.STANDART)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccTabelleUnzulassig,
+        fluentAPI.SetDxBindingCheck(uccTabelleUnzulassig,
                                                             Function(x) x.SelectedItem.UNZULASSIG)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctTyp, Function(x) x.SelectedItem.TYP)
+        fluentAPI.SetDxBindingText(uctTyp, Function(x) x.SelectedItem.TYP)
         ' Help bindings take both the stored value and the list the user picks from; the second
         ' lambda names the view model source.
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchSteuerart, Function(x) x.SelectedItem.STEUERART,
+        fluentAPI.SetDxBindingHelp(uchSteuerart, Function(x) x.SelectedItem.STEUERART,
                                                             Function(x) x.SQL_DataSource_Steuerart)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchBahnTyp, Function(x) x.SelectedItem.BAHN_KAT,
+        fluentAPI.SetDxBindingHelp(uchBahnTyp, Function(x) x.SelectedItem.BAHN_KAT,
                                                             Function(x) x.SQL_DataSource_BahnKategory)
         ' IST_BAHN is bound through the view model's Field_IST_BAHN rather than SelectedItem, and
         ' the same property drives the lock on uchBahnTyp. A changed checkbox therefore relocks
         ' that field.
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstBahn,
+        fluentAPI.SetDxBindingCheck(uccIstBahn,
                                                             Function(x) x.Field_IST_BAHN)
-        fluentAPI.SetDxBindingInt(Of T_KAT_ADRESSE_ViewModel)(ucnAdrNrVon,
+        fluentAPI.SetDxBindingInt(ucnAdrNrVon,
                                                            Function(x) x.SelectedItem.ADR_NUMMER_VON)
-        fluentAPI.SetDxBindingInt(Of T_KAT_ADRESSE_ViewModel)(ucnAdrNrBis,
+        fluentAPI.SetDxBindingInt(ucnAdrNrBis,
                                                            Function(x) x.SelectedItem.ADR_NUMMER_BIS)
         ' Like IST_BAHN, these flags go through Field_ properties on the view model instead of
         ' SelectedItem directly.
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstBearbeitbar,
+        fluentAPI.SetDxBindingCheck(uccIstBearbeitbar,
                                                             Function(x) x.Field_IST_BEARBEITBAR)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstWaldbesitzer,
+        fluentAPI.SetDxBindingCheck(uccIstWaldbesitzer,
                                                              Function(x) x.SelectedItem.IST_WALDBESITZER)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstLieferant, Function(x) x.SelectedItem.IST_LIEFERANT)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstAusfuhrende,
+        fluentAPI.SetDxBindingCheck(uccIstLieferant, Function(x) x.SelectedItem.IST_LIEFERANT)
+        fluentAPI.SetDxBindingCheck(uccIstAusfuhrende,
                                                              Function(x) x.SelectedItem.IST_AUSFUHRENDE)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstAugangsRechnung,
+        fluentAPI.SetDxBindingCheck(uccIstAugangsRechnung,
                                                             Function(x) x.Field_IST_AUSGANGSRECHNUNG)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstRechnung2,
+        fluentAPI.SetDxBindingCheck(uccIstRechnung2,
                                                             Function(x) x.Field_IST_RECHNUNG2)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstGutschrift2,
+        fluentAPI.SetDxBindingCheck(uccIstGutschrift2,
                                                             Function(x) x.Field_IST_GUTSCHRIFT2)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstLeerHabart,
+        fluentAPI.SetDxBindingCheck(uccIstLeerHabart,
                                                             Function(x) x.SelectedItem.IST_LEER_HABART)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIstRechnung,
+        fluentAPI.SetDxBindingCheck(uccIstRechnung,
                                                             Function(x) x.Field_IST_RECHNUNG)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccPreisFurAndereAdr,
+        fluentAPI.SetDxBindingCheck(uccPreisFurAndereAdr,
                                                             Function(x) x.SelectedItem.IST_VERTRAG_PREIS_SONSTIGE)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIST_PREISKALK_NICHT_ANZEIGEN,
+        fluentAPI.SetDxBindingCheck(uccIST_PREISKALK_NICHT_ANZEIGEN,
                                                            Function(x) x.SelectedItem.IST_PREISKALK_NICHT_ANZEIGEN)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIST_HAB_ANZEIGEN,
+        fluentAPI.SetDxBindingCheck(uccIST_HAB_ANZEIGEN,
                                                         Function(x) x.SelectedItem.IST_HDS_GRID_ANZEIGEN)
-        fluentAPI.SetDxBindingCheck(Of T_KAT_ADRESSE_ViewModel)(uccIST_KALK_AUSSCHLIESSEN,
+        fluentAPI.SetDxBindingCheck(uccIST_KALK_AUSSCHLIESSEN,
                                                          Function(x) x.SelectedItem.IST_KALK_AUSSCHLIESSEN)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctBezeichnungRech,
+        fluentAPI.SetDxBindingText(uctBezeichnungRech,
                                                             Function(x) x.SelectedItem.BEZEICHNUNG_RECH)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctBezeichnungAngebot,
+        fluentAPI.SetDxBindingText(uctBezeichnungAngebot,
                                                             Function(x) x.SelectedItem.BEZEICHNUNG_ANGEBOT)
-        fluentAPI.SetDxBindingText(Of T_KAT_ADRESSE_ViewModel)(uctBezeichnungVertrag,
+        fluentAPI.SetDxBindingText(uctBezeichnungVertrag,
                                                             Function(x) x.SelectedItem.BEZEICHNUNG_VERTRAG)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchHabArt, Function(x) x.SelectedItem.HABART,
+        fluentAPI.SetDxBindingHelp(uchHabArt, Function(x) x.SelectedItem.HABART,
                                                             Function(x) x.SQL_DataSource_HabArt)
         ' RECH_KUNDE, RECH_PREIS and RECH_MWST share the single SQL_DataSource_UpdRech list, so
         ' changing that source changes the choices offered in all three.
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchUpdRechKunde, Function(x) x.SelectedItem.RECH_KUNDE,
+        fluentAPI.SetDxBindingHelp(uchUpdRechKunde, Function(x) x.SelectedItem.RECH_KUNDE,
                                                             Function(x) x.SQL_DataSource_UpdRech)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchUpdRechPreis, Function(x) x.SelectedItem.RECH_PREIS,
+        fluentAPI.SetDxBindingHelp(uchUpdRechPreis, Function(x) x.SelectedItem.RECH_PREIS,
                                                             Function(x) x.SQL_DataSource_UpdRech)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchUpdRechMwst, Function(x) x.SelectedItem.RECH_MWST,
+        fluentAPI.SetDxBindingHelp(uchUpdRechMwst, Function(x) x.SelectedItem.RECH_MWST,
                                                             Function(x) x.SQL_DataSource_UpdRech)
         ' Each template type has its own source (Rech, Liefer, Vertrag), so the three pickers are
         ' filled from separate lists.
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchRepTemplate,
+        fluentAPI.SetDxBindingHelp(uchRepTemplate,
                                                            Function(x) x.SelectedItem.TEMPLATE_RECHNUNG,
                                                            Function(x) x.SQL_DataSource_RepTeplate_Rech)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchRepLieferTemplate,
+        fluentAPI.SetDxBindingHelp(uchRepLieferTemplate,
                                                        Function(x) x.SelectedItem.TEMPLATE_LIEFERSCHEIN,
                                                        Function(x) x.SQL_DataSource_RepTeplate_Liefer)
-        fluentAPI.SetDxBindingHelp(Of T_KAT_ADRESSE_ViewModel)(uchRepVertragTemplate,
+        fluentAPI.SetDxBindingHelp(uchRepVertragTemplate,
          Function(x) x.SelectedItem.TEMPLATE_VERTRAG,
          Function(x) x.SQL_DataSource_RepTeplate_Vertrag)
 

@@ -166,4 +166,28 @@ Partial Public Class F_A_T_KAT_ADRESSE
         ' The export menu opens at the current mouse position.
         pmExport.ShowPopup(MousePosition)
     End Sub
+    ''' <summary>
+    ''' Handlers InitializeBindings joins to the view model: the edit mode switches the buttons, New focuses the ID
+    ''' and Edit the number, Save is checked before and the buttons reset after.
+    ''' </summary>
+    Private Sub EditModeChanged(ByVal pEditMode As Boolean)
+        EnableButtons(Not pEditMode)
+    End Sub
+
+    Private Sub NewItemAddedHandler()
+        ucnTabelleID.Focus()
+    End Sub
+
+    Private Sub EditItemAddedHandler()
+        uctTabelleNummer.Focus()
+    End Sub
+
+    Private Sub SaveItemAddedHandler()
+        OnValid()
+    End Sub
+
+    Private Sub DeleteItemAddedHandler()
+        AfterSave()
+    End Sub
+
 End Class
