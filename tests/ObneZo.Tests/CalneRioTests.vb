@@ -131,6 +131,49 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
+    Public Sub F_A_T_GEMARKUNG_NewThenSave_ThroughTheFormsItems_WritesTheDistrict()
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        ' The form's map names the entry assembly, which ZenroRaTests gives the runner's domain.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        Dim userBefore As Integer = C_SharedData.ID_User, aclBefore As Integer = C_SharedData.ID_ACL
+        C_SharedData.ID_User = 1
+        C_SharedData.ID_ACL = 1
+        Dim shown As DataRow = Nothing
+        Try
+            Using f As New F_A_T_GEMARKUNG()
+                Dim m As Func(Of String, Object) = Function(n) GetType(F_A_T_GEMARKUNG).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        m("bbiNeu").PerformClick()
+                        m("uctGemarkung").Value = "Eichwald"
+                        m("uctGemarkungKnzhl").Value = "1234"
+                        m("ucnFlur").Value = "3"
+                        m("ucnHektar").Value = "1.5"
+                        m("bbiSpeichern").PerformClick()
+                        ' The grid is reloaded through wfp_T_GEMARKUNG_SEL and focuses the saved row.
+                        shown = m("gvGemarkung").GetFocusedDataRow()
+                        If m("bbiSpeichern").Enabled Then m("bbiAbbrechen").PerformClick()
+                        f.Close()
+                    End Sub))
+                f.Run(False)
+            End Using
+        Finally
+            C_SharedData.ID_User = userBefore
+            C_SharedData.ID_ACL = aclBefore
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+
+        Dim t As DataTable = C_Data.Table("SELECT ID, FLUR, HEKTAR, ID_ACL_ORG FROM T_GEMARKUNG WHERE GEMARKUNG = 'Eichwald'")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(3, CInt(t.Rows(0)("FLUR")))
+        Assert.Equal(1.5D, CDec(t.Rows(0)("HEKTAR")))
+        Assert.Equal(1, CInt(t.Rows(0)("ID_ACL_ORG")))
+        Assert.Equal("Eichwald", shown("GEMARKUNG").ToString)
+        Assert.Equal("ZENTRALE", shown("ACL_ORG_KURZ").ToString)
+    End Sub
+
+    <Fact>
     Public Sub BooleanToCheckStateConverter_maps_only_Checked_back_to_True()
         Dim conv = BooleanToCheckStateConverter.DefValue
         Assert.Equal(Windows.Forms.CheckState.Checked, conv.Convert(True))

@@ -91,7 +91,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void MoveFirst() { if (RowCount > 0) FocusedRowHandle = 0; }
         public void MoveLast() { FocusedRowHandle = RowCount - 1; }
         public bool IsNewItemRow(int rowHandle) { return rowHandle == DevExpress.XtraGrid.GridControl.NewItemRowHandle; }
-        public bool UpdateCurrentRow() { return ValidateRowData(FocusedRowHandle); }
+        public bool UpdateCurrentRow() { return !IsValidRowHandle(FocusedRowHandle) || ValidateRowData(FocusedRowHandle); }
         /// <summary>Removes the row from the DataSource's list (a DataRowView is deleted).</summary>
         public void DeleteRow(int rowHandle)
         {
@@ -199,7 +199,7 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>The focused row, as the grid reports it.</summary>
         public int FocusedRowHandle
         {
-            get { return focusedRowHandle; }
+            get { return RowCount == 0 ? DevExpress.XtraGrid.GridControl.InvalidRowHandle : focusedRowHandle; }
             set
             {
                 if (RowCount == 0) value = 0; else value = Math.Max(0, Math.Min(RowCount - 1, value));
