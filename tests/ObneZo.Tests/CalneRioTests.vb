@@ -214,6 +214,17 @@ Public Class CalneRioTests
         C_Data.ExecuteSQL("UPDATE ADR SET NAME = 'Tanne' WHERE ID = " & id)
         Assert.EndsWith(": Tanne Anna (4711 - AF)", C_Adr.getFormCaption(id))
 
+        ' The address list's delete path refuses an address that still has documents.
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        Try
+            C_Data.ExecuteSQL("INSERT INTO WFP32_DOKUMENTE (ID_ADR) VALUES (@ID)", {C_Data.ParBindInt32("ID", id)})
+            Assert.False(C_Delete.ADR(Nothing, CStr(id)))
+            Assert.Contains("FE-AD-29", File.ReadAllText(log))
+            C_Data.ExecuteSQL("DELETE FROM WFP32_DOKUMENTE")
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
         C_Data.ExecuteSQL("DELETE FROM ADR WHERE ID = " & id)
         Assert.Equal(0, C_Adr.getAclOrg_ID(id))
         Assert.False(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
