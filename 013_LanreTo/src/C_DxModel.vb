@@ -20,11 +20,7 @@ Public Class C_DxModel
         If pGrid Is Nothing OrElse pIdModel Is Nothing OrElse Not Integer.TryParse(pIdModel.ToString, id) OrElse id = 0 Then Return False
         Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM FROM MODELS WHERE ID = @ID",
                                            New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", id)})
-        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return False
-        Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
-            pGrid.MainView.RestoreLayoutFromStream(ms)
-        End Using
-        Return True
+        Return RestoreLayout(pGrid, dt)
     End Function
 
     ''' <summary>Loads the model's first layout into pGrid and, when pWithSecond is set, its second one into pGrid2 (if given).</summary>
@@ -33,11 +29,7 @@ Public Class C_DxModel
         If Not pWithSecond OrElse pGrid2 Is Nothing Then Return True
         Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM2 FROM MODELS WHERE ID = @ID",
                                            New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", CInt(pIdModel))})
-        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) Then
-            Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
-                pGrid2.MainView.RestoreLayoutFromStream(ms)
-            End Using
-        End If
+        RestoreLayout(pGrid2, dt)
         Return True
     End Function
 
@@ -63,6 +55,11 @@ Public Class C_DxModel
         If pGrid Is Nothing OrElse pGrid.MainView Is Nothing OrElse Not Integer.TryParse(pIdModel, id) Then Return False
         Dim dt As DataTable = C_Data.Table("SELECT MODEL_STREAM FROM MODELS_COCKPIT WHERE ID_MODELS = @ID AND MODULE_TAG = @TAG",
                                            New Microsoft.Data.SqlClient.SqlParameter() {C_Data.ParBindInt32("ID", id), C_Data.ParBindNVarCh("TAG", 100, pModuleTag)})
+        Return RestoreLayout(pGrid, dt)
+    End Function
+
+    ''' <summary>Restores pGrid's layout from the stream in the first cell of dt; False when there is none.</summary>
+    Private Shared Function RestoreLayout(ByVal pGrid As DevExpress.XtraGrid.GridControl, ByVal dt As DataTable) As Boolean
         If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return False
         Using ms As New MemoryStream(CType(dt.Rows(0)(0), Byte()))
             pGrid.MainView.RestoreLayoutFromStream(ms)
