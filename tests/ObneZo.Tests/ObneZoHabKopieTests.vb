@@ -7,31 +7,10 @@ Imports Xunit
 ''' another header, lot and pile keeps its own columns and takes the new ones.
 ''' </summary>
 Public Class ObneZoHabKopieTests
-    Implements IDisposable
-
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezo-habkopie-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True"
+    Inherits FreshDatabaseTest
 
     Public Sub New()
-        Directory.CreateDirectory(_dir)
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
-        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
-            d = d.Parent
-        End While
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Path.Combine(d.FullName, "db"))
-        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
-            c.Open()
-        End Using
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
-        C_Data.CloseConnection()
-        C_Data.Instance(_connStr)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        C_Data.CloseConnection()
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
-        Directory.Delete(_dir, True)
+        MyBase.New("obnezo-habkopie-")
     End Sub
 
     <Fact>

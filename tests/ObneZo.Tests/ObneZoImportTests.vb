@@ -6,34 +6,10 @@ Imports Xunit
 ''' The WFP import's mapping form (F_Imp_Zuord_WFP) and the AI settings (AIConfig).
 ''' </summary>
 Public Class ObneZoImportTests
-    Implements IDisposable
-
-    ' A fresh stand-in database (made from db/) in a temp folder: the form reads its captions from it.
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezo-imp-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoImpTest;Integrated Security=True"
+    Inherits FreshDatabaseTest
 
     Public Sub New()
-        Directory.CreateDirectory(_dir)
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
-        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
-            d = d.Parent
-        End While
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Path.Combine(d.FullName, "db"))
-        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
-            c.Open()
-        End Using
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
-        DorlaVex.C_Data.CloseConnection()
-        DorlaVex.C_Data.Instance(_connStr)
-        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
-        DorlaVex.C_Data.CloseConnection()
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
-        Directory.Delete(_dir, True)
+        MyBase.New("obnezo-imp-", "ObneZoImpTest")
     End Sub
 
     <Fact>

@@ -6,31 +6,10 @@ Imports Xunit
 ''' The invoice form's customer block (ucKunde) on a fresh stand-in database (made from db/) in a temp folder.
 ''' </summary>
 Public Class ObneZoRechTests
-    Implements IDisposable
-
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezo-rech-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True"
+    Inherits FreshDatabaseTest
 
     Public Sub New()
-        Directory.CreateDirectory(_dir)
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
-        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not File.Exists(Path.Combine(d.FullName, "db", "01_schema.sql"))
-            d = d.Parent
-        End While
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Path.Combine(d.FullName, "db"))
-        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
-            c.Open()
-        End Using
-        Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
-        C_Data.CloseConnection()
-        C_Data.Instance(_connStr)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        C_Data.CloseConnection()
-        Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
-        Directory.Delete(_dir, True)
+        MyBase.New("obnezo-rech-")
     End Sub
 
     Private Shared Function NewId(sql As String) As Integer

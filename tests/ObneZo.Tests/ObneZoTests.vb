@@ -26,15 +26,18 @@ Public Class ObneZoTests
 End Class
 
 ''' <summary>
-''' The main window's jobs on a fresh stand-in database (made from db/) in a temp folder.
+''' A fresh stand-in database (made from db/) in a temp folder, opened as DorlaVex's connection; the stand-in message box
+''' writes to messages.log there instead of blocking.
 ''' </summary>
-Public Class ObneZoMainWindowTests
+Public MustInherit Class FreshDatabaseTest
     Implements IDisposable
 
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "obnezo-main-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _connStr As String = "Data Source=.;Initial Catalog=ObneZoTest;Integrated Security=True"
+    Protected ReadOnly _dir As String
+    Protected ReadOnly _connStr As String
 
-    Public Sub New()
+    Protected Sub New(ByVal pDirPrefix As String, Optional ByVal pCatalog As String = "ObneZoTest")
+        _dir = Path.Combine(Path.GetTempPath(), pDirPrefix & Guid.NewGuid().ToString("N"))
+        _connStr = "Data Source=.;Initial Catalog=" & pCatalog & ";Integrated Security=True"
         Directory.CreateDirectory(_dir)
         Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", _dir)
         Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -56,6 +59,18 @@ Public Class ObneZoMainWindowTests
         DorlaVex.C_Data.CloseConnection()
         Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
         Directory.Delete(_dir, True)
+    End Sub
+
+End Class
+
+''' <summary>
+''' The main window's jobs on a fresh stand-in database (made from db/) in a temp folder.
+''' </summary>
+Public Class ObneZoMainWindowTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("obnezo-main-")
     End Sub
 
     <Fact>
