@@ -642,7 +642,7 @@ Partial Public Class F_Rech_AutomAbrech
 
   Private Sub bbiTabellen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiTabellen.ItemClick
     Dim id As Integer = FocusedRechKopf()
-    If id <> 0 AndAlso C_Rech.ArtikelSpalte(id, C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = " & CInt(gvAbr.GetFocusedRowCellValue("ID"))).Rows(0)(0).ToString, "") Then
+    If id <> 0 AndAlso C_Rech.ArtikelSpalte(id, C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = @ID", {C_Data.ParBindInt32("ID", CInt(gvAbr.GetFocusedRowCellValue("ID")))}).Rows(0)(0).ToString, "") Then
       RefreshGrid()
       bolChange = True
     End If

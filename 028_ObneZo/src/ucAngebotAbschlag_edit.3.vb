@@ -154,7 +154,7 @@ Partial Public Class ucAngebotAbschlag_edit
         ' strID_T_MWST lists the VAT rates of the offer's wood lines, e.g. "3,7"; empty when read-only.
         strID_T_MWST = ""
         If Not bolReadOnly Then
-            Dim dtHolzMwst As DataTable = DorlaVex.C_Data.Table("SELECT ID_T_MWST FROM ANGEBOT_HOLZ WHERE ID_T_MWST IS NOT NULL AND ID_ANGEBOT_KOPF = " & IdAngebotKopf & " GROUP BY ID_T_MWST")
+            Dim dtHolzMwst As DataTable = DorlaVex.C_Data.Table("SELECT ID_T_MWST FROM ANGEBOT_HOLZ WHERE ID_T_MWST IS NOT NULL AND ID_ANGEBOT_KOPF = @ID GROUP BY ID_T_MWST", {DorlaVex.C_Data.ParBindInt32("ID", IdAngebotKopf)})
             For i As Integer = 0 To dtHolzMwst.Rows.Count - 1
                 strID_T_MWST = strID_T_MWST & IIf(strID_T_MWST = "", "", ",") & dtHolzMwst.Rows(i)(0)
             Next
@@ -165,7 +165,7 @@ Partial Public Class ucAngebotAbschlag_edit
             colErr.Add(New Object() {dtAbschlagDef.Rows(j)("IST_BRUTTO_CALC"), dtAbschlagDef.Rows(j)("IST_SELEKTION"), dtAbschlagDef.Rows(j)("IST_BEZUGSZEILE"), dtAbschlagDef.Rows(j)("IST_SKONTO"), dtAbschlagDef.Rows(j)("IST_MWST")}, dtAbschlagDef.Rows(j)("ID").ToString, Nothing, Nothing)
         Next
         ' The templates are chosen by the address category type, as for invoices: "ABSCHLAG_" plus TYP.
-        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM ANGEBOT_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = ANGEBOT_KOPF.ID_T_KAT_ADRESS WHERE ANGEBOT_KOPF.ID = " & IdAngebotKopf)
+        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM ANGEBOT_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = ANGEBOT_KOPF.ID_T_KAT_ADRESS WHERE ANGEBOT_KOPF.ID = @ID", {DorlaVex.C_Data.ParBindInt32("ID", IdAngebotKopf)})
         strRelation = "ABSCHLAG_" & If(dtTyp.Rows.Count = 0, "", dtTyp.Rows(0)(0).ToString)
         If Not pEdit Then
             InitModelle()
@@ -210,7 +210,7 @@ Partial Public Class ucAngebotAbschlag_edit
         bolSave = False
         ' Stored IDs are reused in ascending order for the grid rows; the rest are deleted.
         Dim idList As New ArrayList
-        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = " & IdAngebotKopf & " ORDER BY ID")
+        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = @ID ORDER BY ID", {DorlaVex.C_Data.ParBindInt32("ID", IdAngebotKopf)})
         For i As Integer = 0 To dt.Rows.Count - 1
             idList.Add(dt.Rows(i)("ID"))
         Next
@@ -228,7 +228,7 @@ Partial Public Class ucAngebotAbschlag_edit
             {"BASISWERT_VON", dtRow("BASISWERT_VON")}, {"BASISWERT_BIS", dtRow("BASISWERT_BIS")}})
         Next
         For i As Integer = 0 To idList.Count - 1
-            DorlaVex.C_Data.ExecuteSQL("DELETE FROM ANGEBOT_ABSCHLAG WHERE ID = " & idList(i))
+            DorlaVex.C_Data.ExecuteSQL("DELETE FROM ANGEBOT_ABSCHLAG WHERE ID = @ID", {DorlaVex.C_Data.ParBindInt32("ID", idList(i))})
         Next
         RefreshGrid()
         _bolChange = True
@@ -242,7 +242,7 @@ Partial Public Class ucAngebotAbschlag_edit
     End Sub
 
     Private Sub RefreshGrid()
-        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = " & IdAngebotKopf & " ORDER BY LINE")
+        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM ANGEBOT_ABSCHLAG WHERE ID_ANGEBOT_KOPF = @ID ORDER BY LINE", {DorlaVex.C_Data.ParBindInt32("ID", IdAngebotKopf)})
     End Sub
 
 End Class

@@ -153,7 +153,7 @@ Partial Public Class ucVertragAbschlag_edit
             colErr.Add(New Object() {dtAbschlagDef.Rows(j)("IST_BRUTTO_CALC"), dtAbschlagDef.Rows(j)("IST_SELEKTION"), dtAbschlagDef.Rows(j)("IST_BEZUGSZEILE"), dtAbschlagDef.Rows(j)("IST_SKONTO"), dtAbschlagDef.Rows(j)("IST_MWST")}, dtAbschlagDef.Rows(j)("ID").ToString, Nothing, Nothing)
         Next
         ' The templates are chosen by the address category type, as for invoices: "ABSCHLAG_" plus TYP.
-        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM VERTRAG_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = VERTRAG_KOPF.ID_T_KAT_ADRESS WHERE VERTRAG_KOPF.ID = " & ID_VertragKopf)
+        Dim dtTyp As DataTable = DorlaVex.C_Data.Table("SELECT T_KAT_ADRESS.TYP FROM VERTRAG_KOPF INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = VERTRAG_KOPF.ID_T_KAT_ADRESS WHERE VERTRAG_KOPF.ID = @ID", {DorlaVex.C_Data.ParBindInt32("ID", ID_VertragKopf)})
         strRelation = "ABSCHLAG_" & If(dtTyp.Rows.Count = 0, "", dtTyp.Rows(0)(0).ToString)
         If Not pEdit Then
             InitModelle()
@@ -198,7 +198,7 @@ Partial Public Class ucVertragAbschlag_edit
         bolSave = False
         ' Stored IDs are reused in ascending order for the grid rows; the rest are deleted.
         Dim idList As New ArrayList
-        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & ID_VertragKopf & " ORDER BY ID")
+        Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = @ID ORDER BY ID", {DorlaVex.C_Data.ParBindInt32("ID", ID_VertragKopf)})
         For i As Integer = 0 To dt.Rows.Count - 1
             idList.Add(dt.Rows(i)("ID"))
         Next
@@ -217,7 +217,7 @@ Partial Public Class ucVertragAbschlag_edit
             {"BASISWERT_VON", dtRow("BASISWERT_VON")}, {"BASISWERT_BIS", dtRow("BASISWERT_BIS")}})
         Next
         For i As Integer = 0 To idList.Count - 1
-            DorlaVex.C_Data.ExecuteSQL("DELETE FROM VERTRAG_ABSCHLAG WHERE ID = " & idList(i))
+            DorlaVex.C_Data.ExecuteSQL("DELETE FROM VERTRAG_ABSCHLAG WHERE ID = @ID", {DorlaVex.C_Data.ParBindInt32("ID", idList(i))})
         Next
         RefreshGrid()
         _bolChange = True
@@ -231,7 +231,7 @@ Partial Public Class ucVertragAbschlag_edit
     End Sub
 
     Private Sub RefreshGrid()
-        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & ID_VertragKopf & " ORDER BY LINE")
+        gcMain.DataSource = DorlaVex.C_Data.Table("SELECT ID_T_ABSCHLAG_TYP,ID_T_ABSCHLAG,LINE,BEZEICHNUNG,WERT,WERT_LINE,CAST(CASE WHEN SUBSET_DEF IS NULL THEN 0 ELSE 1 END AS bit) AS CHKSUBSET_DEF,SUBSET_DEF,ID_T_MWST,MWST_WIE_HOLZ,SKONTO,WHEN_0_UNTERDRUCK,ERLOESRELEVANT,BASISWERT_VON,BASISWERT_BIS,ID FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = @ID ORDER BY LINE", {DorlaVex.C_Data.ParBindInt32("ID", ID_VertragKopf)})
     End Sub
 
     Private Sub gvMain_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvMain.FocusedRowChanged
