@@ -257,4 +257,38 @@ Public Enum ucMssgBoxTyp
     Warning_2Button = Sicher
     PromoteInformation = Info
     Inform = Info
+    ''' <summary>
+    ''' Names the forms of the main program's cycle pass: error, info and yes/no(/cancel) boxes.
+    ''' </summary>
+    MB_FatalError = Fehler
+    MsgError = Fehler
+    Critic = Fehler
+    Warnung_OK = Fehler
+    Exclamat = Fehler
+    vbAlert = Fehler
+    mCritical = Fehler
+    eStop = Fehler
+    Att = Fehler
+    Falsch = Fehler
+    ucMssgstop = Fehler
+    UnterbruchFehler = Fehler
+    MsgWarn = Fehler
+    mssgOK = Info
+    BoxOK = Info
+    ucMssgBoxTyp_MsgOk = Info
+    OKInformation = Info
+    [Nothing] = Info
+    InfoOk = Info
+    mssgI = Info
+    Success = Info
+    mOkCancel = Sicher
+    vbQuestion_YesNo = Sicher
+    ucMssgJaNein = Sicher
+    eYesNo = Sicher
+    btYesNo = Sicher
+    Yes = Sicher
+    MsgYesNo = Sicher
+    Fragestellung = Sicher
+    ConfirmationYesNo = Sicher
+    vbQuestion_YesNoCancel = SicherAbrech
 End Enum
