@@ -202,17 +202,54 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
-    Public Sub Address_created_found_changed_and_deleted_is_seen_by_C_Adr()
+    Public Sub ucAdr1_new_address_saved_then_changed_through_its_own_save()
+        ' The address tab as F_Adresse drives it: ActionEdit(True) fills the defaults, ActionSave inserts, then updates.
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, STANDART, UNZULASSIG) VALUES ('D', 'Deutschland', 1, 0)")
+        Dim userBefore As Integer = C_SharedData.ID_User, aclBefore As Integer = C_SharedData.ID_ACL
+        C_SharedData.ID_User = 1
+        C_SharedData.ID_ACL = 1
+        Try
+            Using uc As New ucAdr1(New C_AdrFormParameter(0))
+                uc.Run()
+                Assert.True(uc.ActionEdit(True))
+                Dim nummer As String = "4711"
+                Field(uc, "ucnNummer").Value = nummer
+                Field(uc, "uctName").Value = "Fichte"
+                Field(uc, "uctVorName").Value = "Anna"
+                Field(uc, "uctKurzbezeichnung").Value = "FI"
+                Dim id As Integer = uc.ActionSave()
+                Assert.True(id > 0, If(File.Exists(log), File.ReadAllText(log), ""))
+                Assert.EndsWith(": Fichte Anna (" & nummer & " - FI)", C_Adr.getFormCaption(id))
+                Field(uc, "uctName").Value = "Tanne"
+                Assert.Equal(id, uc.ActionSave())
+                Assert.EndsWith(": Tanne Anna (" & nummer & " - FI)", C_Adr.getFormCaption(id))
+                ' The default nation that ActionEdit(True) chose is saved with it.
+                Assert.Equal(1, CInt(C_Data.Table("SELECT COUNT(*) FROM ADR WHERE ID_T_NATIONEN = 1").Rows(0)(0)))
+                ' The address list's delete: asked, locked, deleted.
+                Assert.True(C_Delete.ADR(Nothing, CStr(id)), If(File.Exists(log), File.ReadAllText(log), ""))
+                Assert.Equal(0, C_Adr.getAclOrg_ID(id))
+            End Using
+        Finally
+            C_SharedData.ID_User = userBefore
+            C_SharedData.ID_ACL = aclBefore
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+    End Sub
+
+    Private Shared Function Field(o As Object, name As String) As Object
+        Return o.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(o)
+    End Function
+
+    <Fact>
+    Public Sub Address_number_uniqueness_and_the_delete_refused_for_an_address_with_documents()
         C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME, VORNAME, KURZBEZEICHNUNG, ID_ACL_ORG) VALUES ('4711', 'Fichte', 'Anna', 'AF', 2)")
         Dim id As Integer = CInt(C_Data.Table("SELECT ID FROM ADR WHERE NUMMER = '4711'").Rows(0)(0))
         Assert.Equal(2, C_Adr.getAclOrg_ID(id))
         ' True when another address has the number: the address itself is not counted, a new one (ID 0) finds it.
         Assert.False(C_Adr.CheckUniqueAdrNummer(id))
         Assert.True(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
-        Assert.EndsWith(": Fichte Anna (4711 - AF)", C_Adr.getFormCaption(id))
-
-        C_Data.ExecuteSQL("UPDATE ADR SET NAME = 'Tanne' WHERE ID = " & id)
-        Assert.EndsWith(": Tanne Anna (4711 - AF)", C_Adr.getFormCaption(id))
 
         ' The address list's delete path refuses an address that still has documents.
         Dim log As String = Path.Combine(_dir, "messages.log")
