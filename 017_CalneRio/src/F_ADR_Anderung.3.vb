@@ -1,6 +1,7 @@
 Imports CalbeTra
 Imports DorlaVex
 Imports LanviVo
+Imports LanviVo.C_Comm
 Imports WfpLocCore
 Imports JalviVia
 Imports ZenroRa

@@ -4,5 +4,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemColorEdit : RepositoryItemPopupBase
     {
         public bool StoreColorAsInteger { get; set; }
+        public DevExpress.XtraEditors.Popup.ColorDialogType ColorDialogType { get; set; }
     }
 }

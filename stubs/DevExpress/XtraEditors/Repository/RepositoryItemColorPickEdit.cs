@@ -4,9 +4,8 @@ using DevExpress.XtraEditors.Popup;
 
 namespace DevExpress.XtraEditors.Repository
 {
-    public class RepositoryItemColorPickEdit : RepositoryItemPopupBase
+    public class RepositoryItemColorPickEdit : RepositoryItemColorEdit
     {
         public Color AutomaticColor { get; set; }
-        public ColorDialogType ColorDialogType { get; set; }
     }
 }
