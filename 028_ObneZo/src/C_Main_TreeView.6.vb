@@ -38,7 +38,7 @@ Partial Public Class C_Main_TreeView
 
             Case "LEIST_FOERDER"
 
-                c_mdiRun.RunF_Foerder(MainForm, SelID)
+                c_mdiRun.RunF_Foerder(MainForm, SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
 
             Case "LOSVORGABE"
 
@@ -61,31 +61,31 @@ Partial Public Class C_Main_TreeView
                 c_mdiRun.RunF_BRIRIVO_BM(MainForm, SelID, tvSelectedNode)
             Case "BER_MEL_VORLAGE"
                 Dim Frm As New F_BRIRIVO_BM_Vorlage
-                RetAction = Frm.Run(SelID)
+                RetAction = Frm.Run(SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
                 Frm.Dispose()
             Case "TRANS_AUF"
                 c_mdiRun.RunF_BRIRIVO_TA(MainForm, SelID, tvSelectedNode)
             Case "TRANS_AUF_VORLAGE"
                 Dim Frm As New F_BRIRIVO_TA_Vorlage
-                RetAction = Frm.Run(SelID)
+                RetAction = Frm.Run(SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
                 Frm.Dispose()
             Case "ANLIEFERBESTAETIGUNG"
                 c_mdiRun.RunF_BRIRIVO_Anlieferbestatig(MainForm, SelID, tvSelectedNode)
             Case "ANLIEFERBESTAETIGUNG_VORLAGE"
                 Dim Frm As New F_BRIRIVO_Anlieferbestatig_Vorlage
-                RetAction = Frm.Run(SelID)
+                RetAction = Frm.Run(SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
                 Frm.Dispose()
             Case "LIEFERSCHEIN"
                 c_mdiRun.RunF_BRIRIVO_LSCH(MainForm, SelID, tvSelectedNode)
             Case "LIEFERSCHEIN_VORLAGE"
                 Dim Frm As New F_BRIRIVO_LSCH_Vorlage
-                RetAction = Frm.Run(SelID)
+                RetAction = Frm.Run(SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
                 Frm.Dispose()
             Case "ANNAHMESCHEIN"
                 c_mdiRun.RunF_BRIRIVO_Annahmeschein(MainForm, SelID, tvSelectedNode)
             Case "ANNAHMESCHEIN_VORLAGE"
                 Dim Frm As New F_BRIRIVO_Annahmeschein_Vorlage
-                RetAction = Frm.Run(SelID)
+                RetAction = Frm.Run(SelID, C_Rights.IsNodeReadOnly(tvSelectedNode))
                 Frm.Dispose()
 
             Case "CIM"
@@ -136,12 +136,12 @@ Partial Public Class C_Main_TreeView
             Case "AUFTRAGE"
                 c_mdiRun.RunF_Auftrage(MainForm, SelID)
             Case "BELEGE"
-                c_mdiRun.RunF_Belege(MainForm, SelID)
+                c_mdiRun.RunF_Belege(MainForm, SelID, False)
             Case "STEH"
                 c_mdiRun.RunF_Steh(MainForm, SelID)
 
             Case "REPORT_CUSTOM"
-                C_Reports.EditCustomReportAddOn()
+                C_Reports.EditCustomReportAddOn(SelID)
 
             Case "BM"
                 Dim Frm As New F_VermWizzard

@@ -142,7 +142,7 @@ Partial Public Class F_A_Eingabe_PlichtN
 
         ' The logistics group and delivery notes stay only when the LOGISTIK licence value is
         ' above zero.
-        If LanviVo.C_SharedData.get_Lizenz("LOGISTIK") > 0 Then
+        If LanviVo.C_SharedData.Lizenz("LOGISTIK") > 0 Then
             ar.Add("GR_LOGISTIK")
             ar.Add("LIEFERSCHEIN")
         End If

@@ -43,7 +43,7 @@ Partial Public Class F_A_Eingabe_PlichtN
         Dim nodeB As TreeListNode
 
 
-        With DorlaVex.C_Data
+        With New DorlaVex.C_Data
             ' Only categories whose UNZULASSIG is 0 or NULL are read; ISNULL makes a NULL count as
             ' allowed. LDNR fixes the order in which the categories are filled. It does not fix
             ' where they sit in the tree, because each one is filled under its existing ADR_ node.

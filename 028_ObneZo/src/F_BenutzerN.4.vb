@@ -1,3 +1,4 @@
+Imports C_Layout = JalviVia.C_Layout
 Imports System.ComponentModel
 Imports DevExpress.Utils.Serializing.Helpers
 Imports DevExpress.XtraBars

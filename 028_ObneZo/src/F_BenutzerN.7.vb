@@ -1,3 +1,4 @@
+Imports DorlaVex.C_Data, LanviVo.C_Layout, LanviVo.C_Rights
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraTab
 Imports DevExpress.XtraTreeList

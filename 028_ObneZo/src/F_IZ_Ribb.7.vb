@@ -285,7 +285,7 @@ Partial Public Class F_IZ_Ribb
                 arrTvSpaltenInhalt.Add(Convert.ToInt32(arrParm(i)))
             Next
         End If
-        Dim frm = New F_ColumnSelect()
+        Dim frm = New CalneRio.F_ColumnSelect()
         ' The same list object is handed to Run and read back afterwards.
         Dim Res = frm.Run(Me.TypIZ, arrTvSpaltenInhalt, cbMain, bbiTreeViewSpalten.Caption, "")
         If Res Then

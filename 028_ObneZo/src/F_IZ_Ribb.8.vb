@@ -27,7 +27,7 @@ Partial Public Class F_IZ_Ribb
             ' 12. A Tag without an underscore is converted whole, so it must then be numeric.
             selColList.Add(CInt(Mid(DirectCast(gvIZ.VisibleColumns(i).Tag, String), InStr(DirectCast(gvIZ.VisibleColumns(i).Tag, String), "_") + 1)))
         Next
-        Dim X = New F_ColumnSelect
+        Dim X = New CalneRio.F_ColumnSelect
         If X.Run(TypIZ, selColList, cbMain, bbiListViewSpalten.Caption, "") Then
             gvIZ.Tag = ""
             For i As Integer = 0 To selColList.Count - 1

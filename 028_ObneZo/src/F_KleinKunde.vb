@@ -32,7 +32,7 @@ Public Class F_KleinKunde
 
     Private Sub F_KLEINKUNDE_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If bbiSpeichern.Enabled() Then
-            Select Case Show("SI-GL-22")
+            Select Case CalneRio.C_MsgboxMeldung.Show("SI-GL-22")
                 Case Yes
                     bbiSpeichern.PerformClick()
                     ' Speichern stays enabled when the required-field check failed, so the close

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraGrid.Columns
-Imports MidetorNGgen.C_Selection
-Imports MidetorNGgen.C_Gen
+Imports WfpNGgen.C_Selection
+Imports WfpNGgen.C_Gen
 Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.Utils.Menu
 Imports DevExpress.Utils

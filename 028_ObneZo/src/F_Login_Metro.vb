@@ -9,6 +9,7 @@ Imports JalviVia
 Imports DorlaVex
 Imports WfpLocCore
 Imports CyvaTra
+Imports CyvaTra.C_XML
 Imports CalneRio.My
 Imports DevExpress.LookAndFeel
 
@@ -150,7 +151,7 @@ Public Class F_Login_Metro
         End If
 
         bo = False
-        With C_Data
+        With New C_Data
             dt = .Table("wfp_USERS_SEL", .ParBindID("ID_USERS", lueUserName.EditValue))
         End With
 
@@ -273,8 +274,8 @@ Public Class F_Login_Metro
     Private Sub lueUserName_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles lueUserName.Validated
 
         Dim dt As DataTable = C_Data.Table("Select ID, KURZ FROM USERS WHERE ID_USERS_VERTRETER = 0" & CInt(lueUserName.EditValue) & _
-                    " AND (VERTRETER_VON Is NULL Or VERTRETER_VON <=" & c_format.TransDate_toSQL() & ")" & _
-                    " AND (VERTRETER_BIS Is NULL Or VERTRETER_BIS >=" & c_format.TransDate_toSQL() & ")" & _
+                    " AND (VERTRETER_VON Is NULL Or VERTRETER_VON <=" & c_format.TransDate_toSQL(Today) & ")" & _
+                    " AND (VERTRETER_BIS Is NULL Or VERTRETER_BIS >=" & c_format.TransDate_toSQL(Today) & ")" & _
                     " AND UNZULASSIG = 0 ORDER BY KURZ")
 
         C_Fill.LookUpEdit(lueVertreter, dt)

@@ -280,7 +280,7 @@ Partial Public Class F_Main_Ribb
         Dim paintStyleName As String = rcMain.Manager.GetController().PaintStyleName
         ' This is true when the paint style name is "DefaultSkin" or any part of it, such as
         ' "Skin". Only then are form skins turned on.
-        If "DefaultSkin".Contains(paintStyleName, StringComparison.CurrentCulture) Then
+        If "DefaultSkin".IndexOf(paintStyleName, StringComparison.CurrentCulture) >= 0 Then
             SkinManager.EnableFormSkins()
         Else
             SkinManager.DisableFormSkins()

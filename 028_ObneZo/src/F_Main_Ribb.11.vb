@@ -252,7 +252,7 @@ Partial Public Class F_Main_Ribb
             Dim tagStr As String = CStr(IIf(bbiFullTextSearch.Tag Is Nothing OrElse dtFullText Is Nothing, "", bbiFullTextSearch.Tag))
 
             Dim frmS As New F_InputBox
-            If frmS.Run("", bbiFullTextSearch.Caption, tagStr) Then
+            If frmS.Run("", bbiFullTextSearch.Caption, tagStr, "") Then
                 ' An empty term discards the current result table instead of running a query.
                 If tagStr = "" Then
                     dtFullText = Nothing
@@ -337,7 +337,7 @@ Partial Public Class F_Main_Ribb
                 End If
             Next
 
-            Dim frmC As New F_ColumnSelect
+            Dim frmC As New CalneRio.F_ColumnSelect
 
             If frmC.Run(tlSelNodeKey, mal, cbMain) Then
 

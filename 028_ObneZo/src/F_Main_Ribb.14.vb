@@ -1,3 +1,4 @@
+Imports ObneZo.c_mdiRun
 Imports DevExpress.XtraBars
 
 Imports DevExpress.XtraReports

@@ -129,7 +129,7 @@ Partial Public Class F_Main_Ribb
             End If
         Next
 
-        Dim tmpF As New F_ColumnSelect
+        Dim tmpF As New CalneRio.F_ColumnSelect
         If tmpF.Run(tlSelNodeKey, tmpArrayList, cbMain) = True Then
 
             Dim tmpStr As String = ""

@@ -225,7 +225,7 @@ Partial Public Class F_Main_Ribb
                     Dim blnOK As Boolean = False
                     Dim strEingabe As String = ""
                     Do
-                        If box.Run(dt.ToString("MMMM yyyy"), $"{C_Loc.MeldungText("IN-LA-01")}{vbNewLine}{ColString("153")}:", strEingabe) Then
+                        If box.Run(dt.ToString("MMMM yyyy"), $"{C_Loc.MeldungText("IN-LA-01")}{vbNewLine}{ColString("153")}:", strEingabe, "") Then
                             ' The confirmation text must equal the sum of today's year, month and
                             ' day as one number, so on day 15 of month 3 it is the year plus 18. A
                             ' wrong entry shows a message and asks again, and cancelling leaves

@@ -1,3 +1,4 @@
+Imports DorlaVex.C_Data
 Imports DevExpress.XtraBars
 Imports Microsoft.Data.SqlClient
 Imports LanviVo

@@ -78,7 +78,7 @@ Partial Public Class F_MenuTreeNode
         End If
 
         ' Rejects text that starts with DEL or INS after trimming, in any letter case.
-        If Left(Me.meSQLCommand.Text.Trim.ToUpper, 3) = "DEL" Or Left(Me.meSQLCommand.Text.Trim.ToUpper, 3) = "INS" Then
+        If Microsoft.VisualBasic.Left(Me.meSQLCommand.Text.Trim.ToUpper, 3) = "DEL" Or Microsoft.VisualBasic.Left(Me.meSQLCommand.Text.Trim.ToUpper, 3) = "INS" Then
             C_MssgBox.Meldung("FE-G1-08{DEL or INS sind ungültig}", ucMssgBoxTyp.Critical, "", "")
             Exit Function
         End If

@@ -60,7 +60,7 @@ Public Class F_Nuts_Auswahl
             ' Grouping relies on the ORDER BY. A new node opens at a level whenever that level or
             ' any level above it changes from the previous row.
             If I = 0 OrElse Wrk.Rows(I - 1)("LANG").ToString <> Wrk.Rows(I)("LANG").ToString Then
-                N0 = TreeList1.AppendNode(New Object() {Wrk.Rows(I)("LANG").ToString}, Nothing)
+                N0 = TreeList1.AppendNode(New Object() {Wrk.Rows(I)("LANG").ToString}, CType(Nothing, DevExpress.XtraTreeList.Nodes.TreeListNode))
                 N0.HasChildren = True
             End If
             If I = 0 OrElse Wrk.Rows(I - 1)("LANG").ToString <> Wrk.Rows(I)("LANG").ToString OrElse Wrk.Rows(I - 1)("LEVEL1").ToString <> Wrk.Rows(I)("LEVEL1").ToString Then

@@ -20,6 +20,9 @@ Partial Public Class F_ZugriffsRechteN
 
     Private bolLoad As Boolean
     Private bolOK As Boolean
+    ' The string group (program key 0) and the string ids that Run loads; declared in no part.
+    Private Const lngModul As Integer = 0
+    Private Const gc_str9 As String = ""
 
     ''' <summary>
     ''' InitializeComponent must run first so that every WithEvents field is assigned before any

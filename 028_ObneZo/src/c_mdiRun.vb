@@ -2104,4 +2104,36 @@ Public Class c_mdiRun
         Return bolResult
     End Function
 
+    ''' <summary>
+    ''' The address, goods catalogue, forest-care contract and map windows are 017's: these hand on to
+    ''' CalneRio.c_mdiRun, so both programs' callers keep one register of open windows.
+    ''' </summary>
+    Public Shared Function RunF_Adr(ByRef MainForm As Object, ByRef _ID_ADR As Integer, ByVal Typ As String) As CalneRio.F_Adresse
+        Return CalneRio.c_mdiRun.RunF_Adr(MainForm, _ID_ADR, Typ)
+    End Function
+
+    Public Shared Function RunF_Adr_isOpen(ByRef _ID_ADR As Integer) As Boolean
+        Return CalneRio.c_mdiRun.RunF_Adr_isOpen(_ID_ADR)
+    End Function
+
+    Public Shared Function RunF_Warenkat(ByRef MainForm As Object, ByRef pIdWarenKatalogByRef As Integer, ByRef pIdSourceWarenKatalog As Integer) As CalneRio.F_Warenkatalog
+        Return CalneRio.c_mdiRun.RunF_Warenkat(MainForm, pIdWarenKatalogByRef, pIdSourceWarenKatalog)
+    End Function
+
+    Public Shared Function RunF_Warenkat_isOpen(ByRef ID_Warenkat As Integer) As Boolean
+        Return CalneRio.c_mdiRun.RunF_Warenkat_isOpen(ID_Warenkat)
+    End Function
+
+    Public Shared Function RunF_WPF(ByRef MainForm As Object, ByRef _ID_WPF As Integer) As CalneRio.F_Waldpflegevertrag
+        Return CalneRio.c_mdiRun.RunF_WPF(MainForm, _ID_WPF)
+    End Function
+
+    Public Shared Function RunF_GMapGridView(ByRef pMainForm As Object, ByVal pNodeTag As String, ByVal pGridview As DevExpress.XtraGrid.Views.Grid.GridView, pAction As String) As CalneRio.F_GMapGridView
+        Return CalneRio.c_mdiRun.RunF_GMapGridView(pMainForm, pNodeTag, pGridview, pAction)
+    End Function
+
+    Public Shared Function RunF_GMapGridView_isOpen(ByVal bolShowMsg As Boolean) As Boolean
+        Return CalneRio.c_mdiRun.RunF_GMapGridView_isOpen(bolShowMsg)
+    End Function
+
 End Class

@@ -5,7 +5,11 @@ namespace DevExpress.LookAndFeel
     public class UserLookAndFeel : DevExpress.Skins.ISkinProvider
     {
         public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
-        public string SkinName { get; set; } = "";
+        string skinName = "";
+        public string SkinName { get { return skinName; } set { if (skinName == value) return; skinName = value; StyleChanged?.Invoke(this, System.EventArgs.Empty); } }
+        /// <summary>Raised when the skin changes.</summary>
+        public event System.EventHandler StyleChanged;
+        public bool CompactUIModeForced { get; set; }
         public bool UseDefaultLookAndFeel { get; set; } = true;
         public LookAndFeelStyle Style { get; set; } = LookAndFeelStyle.Skin;
         public UserLookAndFeel ActiveLookAndFeel { get { return UseDefaultLookAndFeel && this != Default ? Default : this; } }

@@ -11,7 +11,7 @@ namespace DevExpress.Spreadsheet
     {
         public string Name { get; set; } = "Sheet1";
         public ColumnCollection Columns { get; } = new ColumnCollection();
-        public List<List<string>> Cells { get; } = new List<List<string>>();
+        public CellCollection Cells { get; } = new CellCollection();
         /// <summary>Puts the table's rows (after a row of column names when asked) from the given cell on.</summary>
         public void Import(DataTable table, bool addHeader, int firstRowIndex, int firstColumnIndex)
         {

@@ -12,5 +12,7 @@ namespace DevExpress.Utils
             Controls.Add(new System.Windows.Forms.Label { Text = caption, Dock = System.Windows.Forms.DockStyle.Fill, TextAlign = System.Drawing.ContentAlignment.MiddleCenter });
         }
         public string Caption { get { return Controls[0].Text; } set { Controls[0].Text = value; } }
+        /// <summary>A wait window with a caption and a title (the window text).</summary>
+        public WaitDialogForm(string caption, string title) : this(caption) { Text = title; FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow; }
     }
 }

@@ -5,6 +5,11 @@ namespace DevExpress.XtraBars
 {
     public class BarAndDockingController : Component, ISupportInitialize
     {
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
+        /// <summary>Appearances of the ribbon (kept, not drawn).</summary>
+        public DevExpress.XtraBars.Ribbon.RibbonAppearances AppearancesRibbon { get; } = new DevExpress.XtraBars.Ribbon.RibbonAppearances();
+        public void BeginUpdate() { }
+        public void EndUpdate() { Changed?.Invoke(this, System.EventArgs.Empty); }
         public BarAndDockingController() { }
         public BarAndDockingController(IContainer container) { container?.Add(this); }
         public string PaintStyleName { get => _paintStyleName; set { _paintStyleName = value; Changed?.Invoke(this, System.EventArgs.Empty); } }

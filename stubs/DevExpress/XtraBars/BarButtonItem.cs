@@ -11,6 +11,7 @@ namespace DevExpress.XtraBars
         /// <summary>The popup menu shown under the button; kept, a click raises ItemClick.</summary>
         public PopupMenu DropDownControl { get; set; }
         public bool ActAsDropDown { get; set; }
+        public bool AllowDrawArrow { get; set; } = true;
         /// <summary>No radial menu is shown by the stand-in; the setting is kept.</summary>
         public bool CloseRadialMenuOnItemClick { get; set; } = true;
         /// <summary>The pressed state of a check-style button.</summary>

@@ -7,5 +7,7 @@ namespace DevExpress.XtraBars
     public class BarItemLink : Component
     {
         public BarItem Item { get { return this as BarItem; } }
+        /// <summary>Whether a separator goes before the link (kept).</summary>
+        public bool BeginGroup { get; set; }
     }
 }

@@ -8,6 +8,8 @@ namespace DevExpress.XtraEditors
     /// <summary>Shows the display text of its value, looked up in Properties.DataSource.</summary>
     public class LookUpEdit : TextEdit
     {
+        /// <summary>Shows the display text of the value again (after the data source changed).</summary>
+        public void RefreshEditValue() { EditValue = EditValue; Refresh(); }
         readonly RepositoryItemLookUpEdit properties = new RepositoryItemLookUpEdit();
         object editValue;
         public LookUpEdit() { ReadOnly = true; }

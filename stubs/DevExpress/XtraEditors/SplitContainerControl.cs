@@ -8,6 +8,7 @@ namespace DevExpress.XtraEditors
         /// <summary>The panel that keeps its size when the control is resized (the values are those of FixedPanel).</summary>
         public new SplitFixedPanel FixedPanel { get { return (SplitFixedPanel)base.FixedPanel; } set { base.FixedPanel = (FixedPanel)value; } }
         public bool ShowCaption { get; set; }
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         /// <summary>True: the panels stand side by side (a vertical splitter bar).</summary>
         public bool Horizontal
         {

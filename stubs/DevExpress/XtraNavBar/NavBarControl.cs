@@ -17,7 +17,10 @@ namespace DevExpress.XtraNavBar
         public int NavigationPaneGroupClientHeight { get; set; }
         public bool StoreDefaultPaintStyleName { get; set; }
         /// <summary>Layout information; the stand-in draws no links, so there is nothing to scroll.</summary>
-        public DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo GetViewInfo() { return new DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo(); }
+        public DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo GetViewInfo() { return viewInfo; }
+        readonly DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo viewInfo = new DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo();
+        /// <summary>The active group fills the control, so a point inside it hits that group.</summary>
+        public NavBarHitInfo CalcHitInfo(Point pt) { return new NavBarHitInfo { Group = ClientRectangle.Contains(pt) ? activeGroup : null }; }
         public NavBarItemCollection Items { get; } = new NavBarItemCollection();
         public LinkSelectionModeType LinkSelectionMode { get; set; }
         /// <summary>The selected link of the active group; setting it makes the link's group active and selects it there.</summary>

@@ -10,7 +10,9 @@ namespace DevExpress.XtraNavBar
         public NavBarItemLinkCollection ItemLinks { get; }
         public int SelectedLinkIndex { get; set; } = -1;
         public NavBarItemLink SelectedLink { get { return SelectedLinkIndex >= 0 && SelectedLinkIndex < ItemLinks.Count ? ItemLinks[SelectedLinkIndex] : null; } }
-        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+        public NavBarImageOptions ImageOptions { get; } = new NavBarImageOptions();
+        public System.Drawing.Image SmallImage { get { return ImageOptions.SmallImage; } set { ImageOptions.SmallImage = value; } }
+        public System.Drawing.Image LargeImage { get { return ImageOptions.LargeImage; } set { ImageOptions.LargeImage = value; } }
         public string Name { get; set; } = "";
         public string Caption { get; set; } = "";
         public NavBarGroupControlContainer ControlContainer { get; set; }

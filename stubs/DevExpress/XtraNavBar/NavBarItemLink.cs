@@ -10,6 +10,7 @@ namespace DevExpress.XtraNavBar
         public NavBarItem Item { get; }
         public NavBarGroup Group { get; internal set; }
         public string Caption { get { return Item?.Caption ?? ""; } }
+        public string ItemName { get { return Item?.Name ?? ""; } }
         public bool Visible { get { return Item == null || Item.Visible; } }
         public void Dispose() { Group?.ItemLinks.Remove(this); Group = null; }
     }

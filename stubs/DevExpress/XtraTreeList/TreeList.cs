@@ -18,6 +18,22 @@ namespace DevExpress.XtraTreeList
     /// and raises the node events from the TreeView's events. Its layout (the columns' order, sorting and widths) is saved as XML.</summary>
     public class TreeList : TreeView, ISupportInitialize
     {
+        /// <summary>The menu manager of the editors (kept).</summary>
+        public object MenuManager { get; set; }
+        public ShowButtonModeEnum ShowButtonMode { get; set; }
+        /// <summary>Sets the focused node's value in the focused column.</summary>
+        public void SetFocusedValue(object value) { if (focusedNode != null && FocusedColumn != null) focusedNode[FocusedColumn] = value; }
+        /// <summary>Expands the node's parents and scrolls it into view.</summary>
+        public void MakeNodeVisible(TreeListNode node) { if (node == null) return; for (var p = node.ParentNode; p != null; p = p.ParentNode) p.Expanded = true; node.View.EnsureVisible(); }
+        /// <summary>Ends editing of a node's text; a cell's value is taken when it is set.</summary>
+        public void CloseEditor() { if (SelectedNode != null && SelectedNode.IsEditing) SelectedNode.EndEdit(false); }
+        /// <summary>Checks or unchecks the node, and with checkChildren its children too.</summary>
+        public void SetNodeCheckState(TreeListNode node, CheckState state, bool checkChildren)
+        {
+            if (node == null) return;
+            node.CheckState = state;
+            if (checkChildren) foreach (var n in node.Nodes) SetNodeCheckState(n, state, true);
+        }
         /// <summary>Opens the focused node's text for editing where the tree allows label editing.</summary>
         public void ShowEditor() { if (LabelEdit) SelectedNode?.BeginEdit(); }
         int nextId, topVisibleNodeIndex;

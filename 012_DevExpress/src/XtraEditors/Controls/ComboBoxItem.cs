@@ -1,3 +1,4 @@
+using DevExpress.Utils;
 using DevExpress.Data.Access;
 using System.ComponentModel;
 using DevExpress.Utils.Editors;

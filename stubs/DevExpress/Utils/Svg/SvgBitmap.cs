@@ -9,6 +9,8 @@ namespace DevExpress.Utils.Svg
     {
         public SvgBitmap(SvgImage image) { Image = image; }
         public SvgImage Image { get; }
+        public SvgImage SvgImage { get { return Image; } }
+        public static SvgBitmap FromFile(string path) { using (var s = System.IO.File.OpenRead(path)) return new SvgBitmap(new SvgImage(s)); }
         public Image Render(SvgPalette palette, double scaleFactor, DefaultBoolean antiAlias, DefaultBoolean highQuality)
         {
             int w = Math.Max(1, (int)Math.Round((Image?.Width > 0 ? Image.Width : 16) * scaleFactor));

@@ -14,6 +14,8 @@ namespace DevExpress.XtraBars.Alerter
     /// </summary>
     public class AlertControl : Component
     {
+        public List<AlertButton> Buttons { get; } = new List<AlertButton>();
+        public AlertFormDisplaySpeed FormDisplaySpeed { get; set; } = AlertFormDisplaySpeed.Moderate;
         public AlertControl() { }
         public AlertControl(IContainer container) { container?.Add(this); }
 

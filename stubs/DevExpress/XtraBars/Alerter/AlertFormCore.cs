@@ -10,6 +10,8 @@ namespace DevExpress.XtraBars.Alerter
         readonly Label label = new Label { Dock = DockStyle.Fill };
         readonly PictureBox picture = new PictureBox { Dock = DockStyle.Left, Width = 40, SizeMode = PictureBoxSizeMode.Zoom };
         AlertInfo info;
+        /// <summary>The window's opacity (0 to 1).</summary>
+        public double OpacityLevel { get { return Opacity; } set { Opacity = value; } }
 
         public AlertFormCore(AlertInfo info)
         {

@@ -8,6 +8,7 @@ namespace DevExpress.XtraBars.Ribbon
 {
     public class RibbonControl : ToolStrip, ISupportInitialize, IDXMenuManager
     {
+        public RibbonOptionsSearchMenu OptionsSearchMenu { get; } = new RibbonOptionsSearchMenu();
         private readonly RibbonBarItems _items;
         public RibbonControl()
         {

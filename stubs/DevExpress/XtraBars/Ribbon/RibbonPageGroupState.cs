@@ -3,5 +3,5 @@
 
 namespace DevExpress.XtraBars.Ribbon
 {
-    public enum RibbonPageGroupState { Auto, Expanded, Collapsed }
+    public enum RibbonPageGroupState { Auto, Expanded, Collapsed, Large }
 }

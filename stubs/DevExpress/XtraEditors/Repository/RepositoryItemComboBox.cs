@@ -8,13 +8,20 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemComboBox : RepositoryItemPopupBase
     {
-        public System.Collections.ArrayList Items { get; } = new ItemList();
+        public ItemList Items { get; } = new ItemList();
         public int DropDownRows { get; set; } = 7;
         public DevExpress.XtraEditors.Controls.TextEditStyles TextEditStyle { get; set; }
         /// <summary>Item list whose AddRange takes an array, as the designer writes it.</summary>
         public class ItemList : System.Collections.ArrayList
         {
             public void AddRange(object[] items) { base.AddRange(items); }
+            /// <summary>Adds an item with a description, a value and an image index.</summary>
+            public DevExpress.XtraEditors.Controls.ImageComboBoxItem Add(string description, object value, int imageIndex)
+            {
+                var item = new DevExpress.XtraEditors.Controls.ImageComboBoxItem(description, value, imageIndex);
+                base.Add(item);
+                return item;
+            }
         }
     }
 }

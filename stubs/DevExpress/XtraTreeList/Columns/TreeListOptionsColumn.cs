@@ -9,6 +9,7 @@ namespace DevExpress.XtraTreeList.Columns
         public bool AllowSort { get; set; } = true;
         public bool AllowSize { get; set; } = true;
         public bool ReadOnly { get; set; }
+        public bool FixedWidth { get; set; }
         public bool ShowInCustomizationForm { get; set; } = true;
         public bool AllowMoveToCustomizationForm { get; set; } = true;
     }

@@ -10,6 +10,9 @@ namespace DevExpress.XtraTreeList.Nodes
     /// It is shown by a WinForms TreeNode of the TreeView underneath.</summary>
     public class TreeListNode
     {
+        /// <summary>Removes the node with its children from its tree.</summary>
+        public void Remove() { TreeList?.DeleteNode(this); }
+        public void CollapseAll() { View.Collapse(false); }
         readonly List<object> values = new List<object>();
         bool hasChildren;
         internal readonly TreeNode View;

@@ -10,6 +10,8 @@ namespace DevExpress.XtraGrid.Views.Base
     /// <summary>A view of a GridControl; its layout is saved and restored as XML.</summary>
     public class BaseView : Component, ISupportInitialize
     {
+        /// <summary>The number of rows the view shows (a column view's rows; 0 for other views).</summary>
+        public int RowCount { get { return this is ColumnView c ? c.RowCount : 0; } }
         int lockUpdate;
 
         public GridControl GridControl { get; set; }

@@ -63,7 +63,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : System.Windows.Forms.ListBindingHelper.GetList(src) as IList; }
         }
-        public int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
+        public new int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
         public int DataRowCount { get { return RowCount; } }
         public int GetRowHandle(int listSourceIndex) { return listSourceIndex; }
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }

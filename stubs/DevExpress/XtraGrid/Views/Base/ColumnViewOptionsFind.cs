@@ -4,5 +4,6 @@ namespace DevExpress.XtraGrid.Views.Base
     public class ColumnViewOptionsFind
     {
         public bool AlwaysVisible { get; set; }
+        public bool ShowCloseButton { get; set; } = true;
     }
 }

@@ -1,11 +1,10 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior.
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridOptionsBehavior
+    public class GridOptionsBehavior : DevExpress.XtraGrid.Views.Base.ColumnViewOptionsBehavior
     {
         public bool FocusLeaveOnTab { get; set; }
         public bool AllowIncrementalSearch { get; set; }
-        public bool Editable { get; set; } = true;
         public DevExpress.Utils.DefaultBoolean AllowFixedGroups { get; set; }
         public DevExpress.Utils.DefaultBoolean AllowPixelScrolling { get; set; }
         public bool AutoExpandAllGroups { get; set; }

@@ -12,7 +12,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool HighlightFindResults { get; set; } = true;
         public bool ShowSearchNavButtons { get; set; } = true;
         public bool ShowFindButton { get; set; } = true;
-        public bool ShowCloseButton { get; set; } = true;
         public bool ShowClearButton { get; set; } = true;
         public bool SearchInPreview { get; set; }
         public string FindFilterColumns { get; set; } = "*";

@@ -1,9 +1,8 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.GridOptionsSelection.
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridOptionsSelection
+    public class GridOptionsSelection : DevExpress.XtraGrid.Views.Base.ColumnViewOptionsSelection
     {
-        public bool MultiSelect { get; set; }
         public GridMultiSelectMode MultiSelectMode { get; set; }
         public DevExpress.Utils.DefaultBoolean ShowCheckBoxSelectorInGroupRow { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;

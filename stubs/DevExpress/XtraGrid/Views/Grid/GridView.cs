@@ -12,6 +12,8 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridView : ColumnView
     {
+        /// <summary>Whether the column customization form is the advanced one (for all grid views; kept).</summary>
+        public static DevExpress.Utils.DefaultBoolean UseAdvancedCustomizationForm { get; set; }
         /// <summary>Focuses the row that failed validation: the stand-in keeps no invalid row apart from the focused one, which stays focused.</summary>
         public void FocusInvalidRow() { }
         readonly SortedSet<int> selected = new SortedSet<int>();
