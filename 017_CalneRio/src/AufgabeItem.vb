@@ -1,4 +1,4 @@
-Imports System.ComponentModel.DataAnnotations
+﻿Imports System.ComponentModel.DataAnnotations
 
 Public Class AufgabeItem
 
@@ -20,9 +20,15 @@ Public Class AufgabeItem
 
     Public Property Description As String
 
+    Public Property UserAufgabeID As Integer
+    Public Property UserAufgabe As String
+
     Public Property UserID As Integer
+    Public Property User As String
 
     Public Property Datum As Date
+
+    Public Property MessageCount As Integer
 
     Public Property DatumCompleted As Date?
 
@@ -49,7 +55,7 @@ Public Class AufgabeItem
 
     ''' <summary>
     ''' Always returns a plain AufgabeItem, never a subclass. New properties must be added here too
-    ''' or they are lost when copying.
+    ''' or they are lost when copying. MessageCount is not copied and stays 0 in the clone.
     ''' </summary>
     Public Function Clone() As AufgabeItem
         Return New AufgabeItem() With {
@@ -57,7 +63,10 @@ Public Class AufgabeItem
             .Title = Me.Title,
             .Description = Me.Description,
             .Datum = Me.Datum,
+            .UserAufgabeID = Me.UserAufgabeID,
+            .UserAufgabe = Me.UserAufgabe,
             .UserID = Me.UserID,
+            .User = Me.User,
             .DatumCompleted = Me.DatumCompleted,
             .ModuleCaption = Me.ModuleCaption,
             .ModuleID = Me.ModuleID,

@@ -103,13 +103,13 @@ Public Class AufgabeEditViewModel
         Me.RaisePropertyChanged(Function(x) x.IDUser)
         Me.RaisePropertyChanged(Function(x) x.Item)
         Me.RaisePropertyChanged(Function(x) x.IsPrivate)
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
     End Sub
     Protected Sub OnIsPrivateChanged()
         RefreshUsers()
         Me.RaisePropertyChanged(Function(x) x.Item)
         Me.RaisePropertyChanged(Function(x) x.IsPrivate)
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
     End Sub
 
     Public Sub RefreshUsers()
@@ -146,11 +146,11 @@ Public Class AufgabeEditViewModel
     End Property
 
     Protected Sub OnItemChanged()
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
         Me.RaisePropertyChanged(Function(x) x.Title)
     End Sub
     Public Sub Update()
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
     End Sub
 
     Public Function CanSave() As Boolean

@@ -67,13 +67,13 @@ Public Class AufgabeItemViewModel
     Protected Sub OnItemChanged()
         ' A freshly loaded item starts unchanged before Save and Delete are re-evaluated.
         HasChanges = False
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
-        Me.RaiseCanExecuteChanged(Function(x) x.Delete())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Delete())
         Me.RaisePropertyChanged(Function(x) x.Title)
     End Sub
     Protected Sub OnHasChangesChanged()
         Me.RaisePropertyChanged(Function(x) x.Title)
-        Me.RaiseCanExecuteChanged(Function(x) x.Save())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Save())
     End Sub
 
     Public Sub Update()

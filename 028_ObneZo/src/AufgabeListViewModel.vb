@@ -68,7 +68,7 @@ Public Class AufgabeListViewModel
         SelectedItem = Items.FirstOrDefault()
     End Sub
     Protected Sub OnSelectedItemChanged()
-        Me.RaiseCanExecuteChanged(Function(x) x.Edit())
+        Me.RaiseCanExecuteChanged(Sub(x) x.Edit())
     End Sub
     Protected Sub OnShowAllItemsChanged()
         ReloadItems(ShowAllItems)

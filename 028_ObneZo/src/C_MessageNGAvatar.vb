@@ -83,7 +83,7 @@ Public Class C_MessageNGAvatar
         Using ms As New MemoryStream(pBytes)
             Dim img As SvgImage = SvgImage.FromStream(ms)
             If img Is Nothing OrElse img.Width <= 0 OrElse img.Height <= 0 Then Return Nothing
-            Dim palette = SvgPaletteHelper.GetSvgPalette(UserLookAndFeel.Default, DevExpress.Utils.Drawing.ObjectState.Normal)
+            Dim palette = SvgPaletteHelper.GetSvgPalette(UserLookAndFeel.Default) ' normal state (the stand-in has no DevExpress.Utils.Drawing, whose name would hide System.Drawing)
             ' Scales so the shorter side reaches SIZE. For example, a 48x32 SVG gives a scale of 3
             ' and renders at 144x96, which is then cropped to 96x96.
             Dim scala As Double = CDbl(SIZE) / Math.Min(img.Width, img.Height)

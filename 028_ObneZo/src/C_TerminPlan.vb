@@ -348,7 +348,7 @@ Public Class C_TerminPlan
 
         Catch ex As Exception
             C_Data.Rollback()
-            ucMssgBox("Speicherfehler$:" & vbNewLine & ex.Message, ucMssgBoxTyp.Critical, "", "")
+            C_MssgBox.ucMssgBox("Speicherfehler$:" & vbNewLine & ex.Message, ucMssgBoxTyp.Critical, "", "")
             Return False
 
         End Try

@@ -68,7 +68,7 @@ Partial Public Class F_TerminPlan2
     ''' </summary>
     Private Sub EnableButtons(Value As Boolean)
 
-        EnabledGroupBoxDX(Not Value, grcoMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, grcoMain)
         ' Year and month are locked while editing, so the period cannot change under unsaved
         ' edits.
         ucnYear.ValueLock = Not Value

@@ -18,7 +18,7 @@ Partial Public Class F_TerminPlan2
 	Private Sub bbiSpeichern_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 		' Writes the week note row keyed by ID_TERMIN_PLAN_BEM, which loadData sets to 0 when no
 		' note exists yet for this year, week and ID_ACL.
-		C_Layout.ExecuteFormatSQL("TERMIN_PLAN_BEM", "ID", ID_TERMIN_PLAN_BEM,
+		LanviVo.C_Layout.ExecuteFormatSQL("TERMIN_PLAN_BEM", "ID", ID_TERMIN_PLAN_BEM,
 																										{{"ID_ACL", C_SharedData.ID_ACL},
 																										{"JAHR", ucnYear},
 																										{"WOCHE", ucnMonth},

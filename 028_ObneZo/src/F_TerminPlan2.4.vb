@@ -110,7 +110,7 @@ Partial Public Class F_TerminPlan2
     End Sub
 
     Private Sub F_TerminPlan2_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        C_Position.SaveFormDX(Me, GridControl1, gcAuftrag)
+        C_Position.SaveFormDX(Me, {GridControl1, gcAuftrag})
     End Sub
 
 #Region "Reihenfolge"

@@ -175,7 +175,7 @@ Public Class ucAufgabeNGDokumente
         Dim ret As String = Path.Combine(windowsTemp, "AufgabeNG_" & pItem.Id, pItem.Name)
         Try
             Directory.CreateDirectory(Path.GetDirectoryName(ret))
-            File.WriteAllBytes(ret, file)
+            IO.File.WriteAllBytes(ret, file)
             JalviVia.C_PrintXtra.OpenFile(ret)
 
         Catch ex As Exception
@@ -199,7 +199,7 @@ Public Class ucAufgabeNGDokumente
             If sfd.ShowDialog(Me) <> DialogResult.OK Then Return
 
             Try
-                File.WriteAllBytes(sfd.FileName, file)
+                IO.File.WriteAllBytes(sfd.FileName, file)
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-66{" & sfd.FileName & "}{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.Achtung, "", "")
                 Return

@@ -150,7 +150,7 @@ Public Class ucWeekPlan
             e.Cache.DrawString(e.Item.ToString(), New Font("Segoe UI", 10), Brushes.Black, rect)
             ' Marking the draw as handled stops the list box from painting the default item over
             ' this fill and text.
-            DirectCast(e, DevExpress.XtraEditors.Drawing.BaseEditCustomDrawArgs).Handled = True
+            e.Handled = True ' (the stand-in has no DevExpress.XtraEditors.Drawing, whose name would hide System.Drawing)
         End Sub
 
     End Class

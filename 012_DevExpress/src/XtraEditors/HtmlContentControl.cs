@@ -6,6 +6,10 @@ namespace DevExpress.XtraEditors {
         public DevExpress.Utils.AppearanceObject Appearance { get; private set; }
         public DevExpress.Utils.Html.HtmlTemplate HtmlTemplate { get; private set; }
         public object HtmlImages { get; set; }
+        /// <summary>The object whose fields the template shows (kept; a change repaints).</summary>
+        public object DataContext { get { return dataContext; } set { dataContext = value; Invalidate(); } }
+        object dataContext;
+        public DevExpress.Utils.DefaultBoolean UseDirectXPaint { get; set; }
         public bool AllowContentSelection { get; set; }
         /// <summary>Text selection is the renderer's part: nothing is selected.</summary>
         public string SelectedText { get { return ""; } }

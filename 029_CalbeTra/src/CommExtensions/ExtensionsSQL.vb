@@ -40,6 +40,7 @@ Namespace CommExtensions
             Return String.Format("CONVERT(datetime, '{0}.{1}.{2} {3}:{4}:{5}', 104)", _
                dateField.Day, dateField.Month, dateField.Year, Right("00" & dateField.Hour, 2), Right("00" & dateField.Minute, 2), Right("00" & dateField.Second, 2))
         End Function
+        <Extension()>
         Public Function ToSQL(ByVal dateField As DateTime?) As String
             If dateField Is Nothing Then
                 Return "NULL"

@@ -23,6 +23,7 @@ namespace DevExpress.LookAndFeel
             public static Color Warning { get { return Color.FromArgb(0xC1, 0x6B, 0x00); } }
             public static Color Critical { get { return Color.FromArgb(0xC5, 0x0F, 0x1F); } }
             public static Color Hyperlink { get { return Color.FromArgb(0x00, 0x66, 0xCC); } }
+            public static Color Information { get { return Color.FromArgb(0x00, 0x78, 0xD4); } }
             public static Color DisabledText { get { return SystemColors.GrayText; } }
         }
     }

@@ -33,5 +33,19 @@ namespace DevExpress.Utils
         public FontStyle FontStyleDelta { get; set; }
         public AppearanceOptions Options { get; } = new AppearanceOptions();
         public TextOptions TextOptions { get; } = new TextOptions();
+        /// <summary>The fore colour set, else the controls' default.</summary>
+        public Color GetForeColor() { return ForeColor.IsEmpty ? SystemColors.ControlText : ForeColor; }
+        public Font GetFont() { return Font; }
+        /// <summary>Draws the text in the bounds with this appearance; cache is a Graphics or an object with a Graphics property.</summary>
+        public void DrawString(object cache, string text, Rectangle bounds)
+        {
+            Graphics g = cache as Graphics ?? cache?.GetType().GetProperty("Graphics")?.GetValue(cache) as Graphics;
+            if (g == null) return;
+            TextFormatFlags f = TextFormatFlags.EndEllipsis;
+            f |= TextOptions.HAlignment == HorzAlignment.Center ? TextFormatFlags.HorizontalCenter : TextOptions.HAlignment == HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left;
+            f |= TextOptions.VAlignment == VertAlignment.Center ? TextFormatFlags.VerticalCenter : TextOptions.VAlignment == VertAlignment.Bottom ? TextFormatFlags.Bottom : TextFormatFlags.Top;
+            if (TextOptions.WordWrap == WordWrap.Wrap) f |= TextFormatFlags.WordBreak;
+            TextRenderer.DrawText(g, text, Font, bounds, GetForeColor(), f);
+        }
     }
 }

@@ -10,11 +10,14 @@ namespace DevExpress.Utils
     {
         public FormatType FormatType { get; set; }
         public string FormatString { get; set; } = "";
-        public void Assign(FormatInfo info) { if (info == null) return; FormatType = info.FormatType; FormatString = info.FormatString; }
+        /// <summary>A provider whose ICustomFormatter (if any) formats the value with FormatString.</summary>
+        public IFormatProvider Format { get; set; }
+        public void Assign(FormatInfo info) { if (info == null) return; FormatType = info.FormatType; FormatString = info.FormatString; Format = info.Format; }
         /// <summary>Formats a value with FormatString.</summary>
         public string GetDisplayText(object val)
         {
             if (val == null || val is DBNull) return "";
+            if (Format?.GetFormat(typeof(ICustomFormatter)) is ICustomFormatter cf) return cf.Format(FormatString, val, Format);
             if (FormatType != FormatType.None && !string.IsNullOrEmpty(FormatString) && val is IFormattable)
                 return ((IFormattable)val).ToString(FormatString, null);
             return val.ToString();

@@ -5,6 +5,7 @@ namespace DevExpress.XtraBars
     {
         bool isChecked;
         public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
+        public BarCheckItem(BarManager manager, bool check) : this() { isChecked = check; if (manager != null) manager.Items.Add(this); }
         public bool BindableChecked { get { return Checked; } set { Checked = value; } }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public BarCheckStyles CheckStyle { get; set; }

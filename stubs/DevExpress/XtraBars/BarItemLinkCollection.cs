@@ -7,6 +7,9 @@ namespace DevExpress.XtraBars
     {
         public new BarItem Add(BarItem item) { base.Add(item); return item; }
         public BarItem Add(BarItem item, string keyTip) { return Add(item); }
+        /// <summary>Items added with beginGroup start a new group (a separator above them).</summary>
+        public HashSet<BarItem> GroupStarts { get; } = new HashSet<BarItem>();
+        public BarItem Add(BarItem item, bool beginGroup) { if (beginGroup) GroupStarts.Add(item); return Add(item); }
         public BarItem Add(BarItem item, bool beginGroup, string keyTip, string dropDownKeyTip, bool visible) { return Add(item); }
     }
 }

@@ -14,6 +14,10 @@ namespace DevExpress.XtraEditors
         public DropDownArrowStyle DropDownArrowStyle { get; set; }
         public object DropDownControl { get; set; }
         public object MenuManager { get; set; }
+        public bool AllowFocus { get { return GetStyle(ControlStyles.Selectable); } set { SetStyle(ControlStyles.Selectable, value); } }
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.XtraEditors.Controls.BorderStyles ButtonStyle { get; set; }
+        public SimpleButtonImageOptions ImageOptions { get; } = new SimpleButtonImageOptions();
         protected override void OnClick(EventArgs e)
         {
             base.OnClick(e);

@@ -9,6 +9,7 @@ namespace DevExpress.XtraEditors
         public DevExpress.Utils.GroupElementLocation CustomHeaderButtonsLocation { get; set; }
         private bool _showCaption = true;
         private string _caption = "";
+        public DevExpress.Utils.ImageOptions CaptionImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
         public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }

@@ -14,6 +14,8 @@ namespace DevExpress.XtraEditors
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
         public bool AllowHtmlString { get; set; }
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+        public bool LineVisible { get; set; }
         /// <summary>Raised by a click on a label whose text holds a link (&lt;href=...&gt;text&lt;/href&gt;).</summary>
         public event DevExpress.Utils.HyperlinkClickEventHandler HyperlinkClick;
         protected override void OnClick(System.EventArgs e)

@@ -18,6 +18,8 @@ namespace DevExpress.XtraEditors
             if (!a.Handled) TextRenderer.DrawText(e.Graphics, GetItemText(Items[e.Index]), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.VerticalCenter);
         }
         public bool IncrementalSearch { get; set; }
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public bool ShowFocusRect { get; set; }
         public bool ItemAutoHeight { get; set; }
         public SortOrder SortOrder { get; set; }
         public void UnSelectAll() { ClearSelected(); }

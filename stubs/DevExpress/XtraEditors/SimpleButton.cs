@@ -23,6 +23,8 @@ namespace DevExpress.XtraEditors
         public ImageLocation ImageLocation { get; set; }
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
+        public DevExpress.XtraEditors.Controls.PaintStyles PaintStyle { get; set; }
+        public DefaultBoolean ShowFocusRectangle { get; set; }
         public bool AllowFocus { get { return GetStyle(ControlStyles.Selectable); } set { SetStyle(ControlStyles.Selectable, value); } }
     }
 }

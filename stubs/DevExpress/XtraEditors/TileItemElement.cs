@@ -10,5 +10,6 @@ namespace DevExpress.XtraEditors
         public TileItemImageScaleMode ImageScaleMode { get; set; }
         public TileItemContentAlignment TextAlignment { get; set; }
         public TileItemAppearances Appearance { get; } = new TileItemAppearances();
+        public TileItemElementImageOptions ImageOptions { get; } = new TileItemElementImageOptions();
     }
 }

@@ -44,6 +44,7 @@ namespace DevExpress.XtraGrid
         public RepositoryItemList RepositoryItems { get; } = new RepositoryItemList();
         public DevExpress.XtraEditors.ControlNavigator EmbeddedNavigator { get; } = new DevExpress.XtraEditors.ControlNavigator();
         public bool UseEmbeddedNavigator { get; set; }
+        public DevExpress.Utils.DefaultBoolean UseDirectXPaint { get; set; }
         public bool ShowOnlyPredefinedDetails { get; set; }
         public GridLevelTree LevelTree { get; } = new GridLevelTree();
         public event KeyEventHandler ProcessGridKey;

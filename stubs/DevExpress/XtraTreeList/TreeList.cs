@@ -100,6 +100,10 @@ namespace DevExpress.XtraTreeList
                 }
             }
         }
+        /// <summary>The ParentFieldName value of top-level records (records whose parent is not found are top-level too).</summary>
+        public object RootValue { get; set; }
+        /// <summary>The record of the data source that the node shows (null for an unbound node).</summary>
+        public object GetDataRecordByNode(TreeListNode node) { return node?.DataRecord; }
         public void BeginInit() { }
         public void EndInit() { RefreshNodes(); }
         public void BeginUnboundLoad() { BeginUpdate(); }
@@ -221,7 +225,7 @@ namespace DevExpress.XtraTreeList
             {
                 int x = pt.X;
                 foreach (var c in VisibleColumns) { if (x < c.Width) { info.Column = c; break; } x -= c.Width; }
-                info.HitInfoType = HitInfoType.Cell;
+                info.HitInfoType = info.Column != null ? HitInfoType.Cell : HitInfoType.Row;
             }
             return info;
         }

@@ -9,5 +9,6 @@ namespace DevExpress.XtraTreeList
         public bool ShowClearButton { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
         public bool ShowFindButton { get; set; } = true;
+        public string FindNullPrompt { get; set; } = "";
     }
 }

@@ -30,6 +30,12 @@ namespace DevExpress.Mvvm.POCO
             return found ?? ServiceContainer.Default.GetService<TService>();
         }
 
+        /// <summary>The service of the view model's view, else the default one; null when none is registered.</summary>
+        public static TService GetService<TService>(this object viewModel) where TService : class
+        {
+            return FindService<TService>(viewModel);
+        }
+
         public static TService GetRequiredService<TService>(this object viewModel) where TService : class
         {
             TService found = FindService<TService>(viewModel);

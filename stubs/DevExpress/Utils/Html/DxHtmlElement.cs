@@ -8,6 +8,8 @@ namespace DevExpress.Utils.Html
     {
         public DxHtmlElement(string id) : base(id) { }
         public List<DxHtmlElement> Children { get; } = new List<DxHtmlElement>();
+        /// <summary>The element that holds this one (null for the root).</summary>
+        public DxHtmlElement ParentElement { get; set; }
         public bool Hidden { get; set; }
         public DxHtmlElementStyle Style { get; } = new DxHtmlElementStyle();
         /// <summary>This element or the first descendant with the id, else Nothing.</summary>

@@ -10,5 +10,6 @@ namespace DevExpress.Utils.Html
         public void SetProperty(string name, string value) { Properties[name] = value; }
         public void SetBackgroundColor(string color) { SetProperty("background-color", color); }
         public void SetForeColor(string color) { SetProperty("color", color); }
+        public void SetVisibility(DevExpress.Utils.Html.Internal.CssVisibility visibility) { SetProperty("visibility", visibility.ToString().ToLowerInvariant()); }
     }
 }

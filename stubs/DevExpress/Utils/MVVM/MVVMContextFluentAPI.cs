@@ -59,6 +59,38 @@ namespace DevExpress.Utils.MVVM
             });
         }
 
+        /// <summary>Binds through a converter: Convert on the way to the control, ConvertBack on the way back.</summary>
+        public void SetBinding<TTarget, TTargetValue, TSourceValue>(TTarget target, Expression<Func<TTarget, TTargetValue>> targetPropertySelector,
+            Expression<Func<TViewModel, TSourceValue>> sourcePropertySelector, IBindingConverter<TSourceValue, TTargetValue> converter)
+        {
+            SetBinding(target, targetPropertySelector, sourcePropertySelector,
+                converter == null ? null : new Func<TSourceValue, TTargetValue>(converter.Convert),
+                converter == null ? null : new Func<TTargetValue, TSourceValue>(converter.ConvertBack));
+        }
+
+        /// <summary>The binding source shows the view-model object; an edit of it through the source runs updateCommand.</summary>
+        public void SetObjectDataSourceBinding<TSourceObject>(System.Windows.Forms.BindingSource bindingSource, Expression<Func<TViewModel, TSourceObject>> sourceObjectSelector, Expression<Action<TViewModel>> updateCommandSelector = null)
+        {
+            if (bindingSource == null) return;
+            Func<TViewModel, TSourceObject> read = sourceObjectSelector.Compile();
+            bool busy = false;
+            object last = null;
+            context.AddRefresher(name =>
+            {
+                if (busy || ViewModel == null) return;
+                object value;
+                try { value = read(ViewModel); }
+                catch (NullReferenceException) { return; }
+                if (ReferenceEquals(last, value) && value != null) return;
+                last = value;
+                busy = true;
+                try { bindingSource.DataSource = value ?? (object)typeof(TSourceObject); }
+                finally { busy = false; }
+            });
+            if (updateCommandSelector != null)
+                bindingSource.CurrentItemChanged += (s, e) => { if (!busy && ViewModel != null) context.Execute(updateCommandSelector); };
+        }
+
         /// <summary>Calls action with the view-model value at once and after every change of it.</summary>
         public void SetTrigger<TValue>(Expression<Func<TViewModel, TValue>> property, Action<TValue> triggerAction)
         {
@@ -90,6 +122,11 @@ namespace DevExpress.Utils.MVVM
         public CommandFluentAPI<TViewModel> WithCommand(Expression<Action<TViewModel>> commandSelector)
         {
             return new CommandFluentAPI<TViewModel>(context, MVVMContext.CommandMethod(commandSelector));
+        }
+
+        public EventFluentAPI<TViewModel, EventArgs> WithEvent(object source, string eventName)
+        {
+            return new EventFluentAPI<TViewModel, EventArgs>(context, source, eventName);
         }
 
         public EventFluentAPI<TViewModel, TEventArgs> WithEvent<TEventArgs>(object source, string eventName) where TEventArgs : EventArgs

@@ -6,9 +6,14 @@ namespace DevExpress.Utils.Menu
 {
     public class DXPopupMenu : DXSubMenuItem
     {
+        public DXPopupMenu() { }
+        /// <summary>beforePopup runs each time before the menu shows.</summary>
+        public DXPopupMenu(System.EventHandler beforePopup) { this.beforePopup = beforePopup; }
+        readonly System.EventHandler beforePopup;
         /// <summary>Shows the visible items as a context menu; a click runs the item's Click.</summary>
         public void ShowPopup(Control control, Point pos)
         {
+            beforePopup?.Invoke(this, System.EventArgs.Empty);
             var strip = new ContextMenuStrip();
             foreach (DXMenuItem item in Items)
             {

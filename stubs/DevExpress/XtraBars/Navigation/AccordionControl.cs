@@ -16,6 +16,7 @@ namespace DevExpress.XtraBars.Navigation
         public List<AccordionControlElement> Elements { get; } = new List<AccordionControlElement>();
         public ExpandElementMode ExpandElementMode { get; set; } = ExpandElementMode.Multiple;
         public ScrollBarMode ScrollBarMode { get; set; }
+        public AccordionControlAppearances Appearance { get; } = new AccordionControlAppearances();
         public event EventHandler<ExpandStateChangedEventArgs> ExpandStateChanged;
         public void BeginUpdate() { updates++; }
         public void EndUpdate() { if (updates > 0) updates--; Arrange(); }

@@ -13,6 +13,7 @@ namespace DevExpress.XtraBars.Navigation
         NavigationPageBase selected;
         public List<NavigationPageBase> Pages { get; } = new List<NavigationPageBase>();
         public DefaultBoolean AllowTransitionAnimation { get; set; }
+        public TransitionAnimationProperties TransitionAnimationProperties { get; } = new TransitionAnimationProperties();
         public void BeginInit() { }
         public void EndInit() { }
         public event EventHandler<SelectedPageChangedEventArgs> SelectedPageChanged;

@@ -6,6 +6,8 @@ namespace DevExpress.XtraBars.Navigation
     {
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public ItemShowMode ItemShowMode { get; set; }
+        /// <summary>A disabled page keeps its tab but can't be selected or edited.</summary>
+        public bool PageEnabled { get { return Enabled; } set { Enabled = value; } }
         public NavigationPageProperties Properties { get; } = new NavigationPageProperties();
     }
 }

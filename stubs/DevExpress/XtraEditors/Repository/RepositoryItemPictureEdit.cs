@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         public bool AllowFocused { get; set; } = true;
         public bool ShowMenu { get; set; } = true;
+        public string NullText { get; set; } = "";
         public DevExpress.XtraEditors.Controls.PictureStoreMode PictureStoreMode { get; set; }
         public bool ShowScrollBars { get; set; }
         public DevExpress.Utils.DefaultBoolean ShowZoomSubMenu { get; set; }

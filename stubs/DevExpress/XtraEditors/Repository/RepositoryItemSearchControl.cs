@@ -4,5 +4,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemSearchControl : RepositoryItemButtonEdit
     {
         public object Client { get; set; }
+        public bool ShowSearchButton { get; set; } = true;
     }
 }

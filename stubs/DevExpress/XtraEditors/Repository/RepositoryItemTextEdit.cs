@@ -28,6 +28,7 @@ namespace DevExpress.XtraEditors.Repository
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
         public bool AllowNullInput { get; set; } = true;
+        public bool ValidateOnEnterKey { get; set; }
         private ScrollBars _scrollBars;
         /// <summary>Passed on to the owning text box.</summary>
         public virtual ScrollBars ScrollBars

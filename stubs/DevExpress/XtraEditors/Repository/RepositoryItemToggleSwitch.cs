@@ -9,6 +9,7 @@ namespace DevExpress.XtraEditors.Repository
         public event System.EventHandler Toggled;
         public HorzAlignment GlyphAlignment { get; set; }
         public string OnText { get; set; } = "On";
+        public bool AutoWidth { get; set; }
         public string OffText { get; set; } = "Off";
     }
 }

@@ -19,6 +19,8 @@ namespace DevExpress.XtraGrid.Columns
         public ColumnView View { get; internal set; }
         public string Name { get; set; } = "";
         public string FieldName { get; set; } = "";
+        /// <summary>The type of an unbound column's values (CustomUnboundColumnData fills them).</summary>
+        public System.Type UnboundDataType { get; set; }
         public object Tag { get; set; }
         public string Caption { get { return caption; } set { caption = value ?? ""; Changed(); } }
         /// <summary>The type of the field in the view's data source (a DataView/DataTable column), else object.</summary>

@@ -73,6 +73,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public int GetFocusedDataSourceRowIndex() { return FocusedRowHandle < 0 ? -1 : FocusedRowHandle; }
         /// <summary>The list the view shows: a table's default view, else the grid's DataSource.</summary>
         public object DataSource { get { var ds = GridControl == null ? null : GridControl.DataSource; var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
+        public object GetFocusedRow() { return GetRow(FocusedRowHandle); }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
         public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }

@@ -9,6 +9,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public DevExpress.Utils.DefaultBoolean AllowFixedGroups { get; set; }
         public DevExpress.Utils.DefaultBoolean AllowPixelScrolling { get; set; }
         public bool AutoExpandAllGroups { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowSmoothScrolling { get; set; }
         public bool ReadOnly { get; set; }
         public bool AllowAddRows { get; set; } = true;
         public bool AllowDeleteRows { get; set; } = true;

@@ -36,6 +36,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int FooterPanelHeight { get; set; }
         public int HorzScrollStep { get; set; }
         public string PreviewFieldName { get; set; } = "";
+        int previewIndent;
+        /// <summary>The left indent of the preview text; a change repaints the view.</summary>
+        public int PreviewIndent { get { return previewIndent; } set { if (previewIndent == value) return; previewIndent = value; LayoutChanged(); } }
+        /// <summary>Repaints a cell: the stand-in grid repaints the view.</summary>
+        public void InvalidateRowCell(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) { GridControl?.Invalidate(); }
         public bool IsFindPanelVisible { get; private set; }
         public void ShowFindPanel() { IsFindPanelVisible = true; }
         public void HideFindPanel() { IsFindPanelVisible = false; }

@@ -15,5 +15,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridMenuType MenuType { get { return menuType ?? (Menu == null ? GridMenuType.User : Menu.MenuType); } }
         public GridHitInfo HitInfo { get; }
         public bool Allow { get; set; } = true;
+        /// <summary>Where the menu is to show, in the grid's client coordinates (the hit point).</summary>
+        public System.Drawing.Point Point { get { return HitInfo == null ? System.Drawing.Point.Empty : HitInfo.HitPoint; } }
     }
 }

@@ -6,6 +6,7 @@ namespace DevExpress.XtraGrid.Views.Tile
     {
         public object GroupValue { get; set; }
         public string Caption { get; set; } = "";
+        public object Tag { get; set; }
         public TileViewKanbanGroupFooterButton FooterButton { get; } = new TileViewKanbanGroupFooterButton();
     }
 }

@@ -39,6 +39,30 @@ namespace DevExpress.XtraGrid.Views.Tile
         public ContextItemCollection ContextButtons { get; } = new ContextItemCollection();
         public ContextButtonOptions ContextButtonOptions { get; } = new ContextButtonOptions();
         public System.Drawing.Color FocusBorderColor { get; set; }
+        public object HtmlImages { get; set; }
+        /// <summary>The HTML template of the tiles (kept; the stand-in grid shows the rows as lines).</summary>
+        public DevExpress.Utils.Html.HtmlTemplate TileHtmlTemplate { get; } = new DevExpress.Utils.Html.HtmlTemplate();
+        /// <summary>The row at a point, as a tile hit (the tile's element bounds are not laid out by the stand-in).</summary>
+        public new ViewInfo.TileViewHitInfo CalcHitInfo(System.Drawing.Point pt)
+        {
+            var h = base.CalcHitInfo(pt);
+            return new ViewInfo.TileViewHitInfo { HitPoint = h.HitPoint, RowHandle = h.RowHandle, HitTest = h.HitTest, ItemInfo = h.RowHandle >= 0 ? new ViewInfo.TileViewItemInfo() : null };
+        }
+        /// <summary>The kanban group whose GroupValue equals the value, or null.</summary>
+        public KanbanGroup GetKanbanGroupByValue(object value)
+        {
+            foreach (KanbanGroup g in OptionsKanban.Groups) if (Equals(g.GroupValue, value)) return g;
+            return null;
+        }
+        /// <summary>The number of rows whose group column value is the group's GroupValue.</summary>
+        public int GetChildRowCount(KanbanGroup group)
+        {
+            if (group == null) return 0;
+            var col = ColumnSet.GroupColumn;
+            int n = 0;
+            for (int i = 0; i < RowCount; i++) if (col != null && Equals(GetRowCellValue(i, col), group.GroupValue)) n++;
+            return n;
+        }
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public event EventHandler<TileViewItemClickEventArgs> ItemClick;
         public event EventHandler<TileViewItemClickEventArgs> ItemDoubleClick;

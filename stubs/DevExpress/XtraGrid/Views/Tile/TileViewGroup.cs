@@ -8,6 +8,8 @@ namespace DevExpress.XtraGrid.Views.Tile
     {
         public TileViewGroup(object groupValue) { GroupValue = groupValue; }
         public object GroupValue { get; }
+        /// <summary>The handle of the group's first row (the stand-in has no group rows: invalid).</summary>
+        public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         public string Text => Convert.ToString(GroupValue);
     }
 }

@@ -12,6 +12,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public BaseEditViewInfo ViewInfo { get; } = new BaseEditViewInfo();
         /// <summary>The cell's value area; cells are not laid out by the stand-in, so it is empty.</summary>
         public System.Drawing.Rectangle CellValueRect { get; set; }
+        /// <summary>The cell's bounds (empty: cells are not laid out by the stand-in).</summary>
+        public System.Drawing.Rectangle Bounds { get; set; }
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
     }
 }

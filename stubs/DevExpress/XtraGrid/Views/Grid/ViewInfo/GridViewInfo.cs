@@ -7,6 +7,12 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridViewInfo(GridView view) { View = view; }
         public GridView View { get; }
         /// <summary>The cell the hit lies in; null when the hit is in no row cell.</summary>
+        /// <summary>The cell of a row and column; null for an invalid row or no column.</summary>
+        public GridCellInfo GetGridCellInfo(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column)
+        {
+            if (column == null || !View.IsValidRowHandle(rowHandle)) return null;
+            return new GridCellInfo(column, rowHandle);
+        }
         public GridCellInfo GetGridCellInfo(GridHitInfo hit)
         {
             if (hit == null || hit.Column == null || !View.IsValidRowHandle(hit.RowHandle)) return null;
