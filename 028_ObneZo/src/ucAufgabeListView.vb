@@ -55,7 +55,7 @@ Public Class ucAufgabeListView
             .SetBinding(titleLabel, Function(lbl) lbl.Text, Function(x) x.Title)
             .SetBinding(gcItems, Function(g) g.DataSource, Function(x) x.Items)
             .SetBinding(tsShowAll, Function(t) t.IsOn, Function(x) x.ShowAllItems)
-            .BindCommand(btnNew, Sub(x) x.New())
+            .BindCommand(btnNew, Sub(x) x.[New]())
             .BindCommand(btnEdit, Sub(x) x.Edit())
         End With
 
