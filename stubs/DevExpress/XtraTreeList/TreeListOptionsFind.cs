@@ -11,5 +11,6 @@ namespace DevExpress.XtraTreeList
         public bool ShowFindButton { get; set; } = true;
         public bool AllowIncrementalSearch { get; set; }
         public DevExpress.Data.Filtering.FilterCondition Condition { get; set; }
+        public string FindNullPrompt { get; set; } = "";
     }
 }

@@ -10,6 +10,7 @@ namespace DevExpress.XtraEditors.Repository
         public HorzAlignment GlyphAlignment { get; set; }
         public string OnText { get; set; } = "On";
         public bool ShowText { get; set; } = true;
+        public bool AutoWidth { get; set; }
         public string OffText { get; set; } = "Off";
     }
 }
