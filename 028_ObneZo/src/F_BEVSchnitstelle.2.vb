@@ -62,7 +62,7 @@ Partial Public Class F_BEVSchnitstelle
     Private Sub EnableButtons(ByVal Value As Boolean)
 
         ' The input group is enabled inversely to the buttons.
-        C_Layout.EnabledGroupBoxDX(Not Value, gcControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcControls)
 
         bbiNeu.Enabled = (Not bolReadOnly) And Value
         bbiNeuImport.Enabled = (Not bolReadOnly) And Value

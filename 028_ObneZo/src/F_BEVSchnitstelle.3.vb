@@ -334,7 +334,7 @@ Partial Public Class F_BEVSchnitstelle
             intAbfrage = CInt(gvAbfragen.GetDataRow(gvAbfragen.FocusedRowHandle)("ID").ToString)
         End If
 
-        If C_Layout.RequiredCheckDX("", gcControls) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcControls) = False Then Exit Sub
         Dim gpPos As GalleZa.C_CoordWGS84 = New GalleZa.C_CoordWGS84("", "")
         If uctGeoPositionLat.Value <> "" And uctGeoPositionLong.Value <> "" Then
             gpPos = New GalleZa.C_CoordWGS84(uctGeoPositionLat.Value, uctGeoPositionLong.Value)

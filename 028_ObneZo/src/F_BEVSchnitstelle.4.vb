@@ -24,7 +24,7 @@ Partial Public Class F_BEVSchnitstelle
 
     Private Sub bbiAbfragen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbfragen.ItemClick
 
-        If C_Layout.RequiredCheckDX("", gcControls) = False Then Exit Sub
+        If LanviVo.C_Layout.RequiredCheckDX("", gcControls) = False Then Exit Sub
 
 
         Dim str_BEV_SERVICE As String = C_Optionen.GetText("BEV_SERVICE")

@@ -224,7 +224,7 @@ Mit <Abbrechen> wird die Liste übersprungen.$", ucMssgBoxTyp.Ja_Nein_Abbrechen,
                     ' with number "1" is inserted.
                     Dim dt As DataTable = C_Data.Table("SELECT ID FROM POLTER WHERE ID_HAB_KOPF = " & Idkopf)
                     If dt.Rows.Count = 0 Then
-                        C_Layout.ExecuteFormatSQL("POLTER", "ID", ID_POLTER, New Object(,) {{"ID_USERS", ID_User},
+                        LanviVo.C_Layout.ExecuteFormatSQL("POLTER", "ID", ID_POLTER, New Object(,) {{"ID_USERS", ID_User},
                                                                                             {"ID_USERS_ANDERUNG", ID_User},
                                                                                             {"ID_HAB_KOPF", Idkopf},
                                                                                             {"NUMMER", "1"}})

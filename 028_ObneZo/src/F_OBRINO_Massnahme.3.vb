@@ -185,9 +185,9 @@ Partial Public Class F_OBRINO_Massnahme
     ''' work the other way round from the edit actions.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not (pValue), gcControlsKopf)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not (pValue), gcControlsKopf)
 
-        C_Layout.EnabledGroupBoxDX(Not (pValue), gcControlsKopfFrei)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not (pValue), gcControlsKopfFrei)
 
         ' Edit actions need view mode, a writable form and the locked toggle unchecked.
         Dim bValue As Boolean = (Not bolReadOnly And pValue) And (Not tgsGesppert.Checked)

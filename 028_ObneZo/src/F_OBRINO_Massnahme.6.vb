@@ -11,6 +11,9 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraReports.UI
 Imports CalneRio
 Imports MidetorNGrep
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Layout
+Imports CylaRa
 
 Partial Public Class F_OBRINO_Massnahme
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -120,9 +123,9 @@ Partial Public Class F_OBRINO_Massnahme
                 ' is never empty.
                 If Trim(dt.Rows(i)(1).ToString) = "" Then msg = "leer sp ( cust_midetor_OBRINO_DRUCK_PRUF  )"
                 Select Case dt.Rows(i)(0).ToString()
-                    Case "INFO" : ucMssgBox(msg, ucMssgBoxTyp.Info)
-                    Case "FEHLER" : Call ucMssgBox(msg, ucMssgBoxTyp.Exclamation) : ok = False : Exit For
-                    Case "SICHER" : If ucMssgBox(msg, ucMssgBoxTyp.Question) <> MsgBoxResult.Yes Then ok = False : Exit For
+                    Case "INFO" : C_MssgBox.ucMssgBox(msg, ucMssgBoxTyp.Info)
+                    Case "FEHLER" : Call C_MssgBox.ucMssgBox(msg, ucMssgBoxTyp.Exclamation) : ok = False : Exit For
+                    Case "SICHER" : If C_MssgBox.ucMssgBox(msg, ucMssgBoxTyp.Question) <> MsgBoxResult.Yes Then ok = False : Exit For
                 End Select
             Next
         End If
@@ -379,9 +382,9 @@ Partial Public Class F_OBRINO_Massnahme
             Case xtpMainMassnahme.Name
                 Call EnableButtons(False)
                 If xtcOBRINO.SelectedTabPage.Name = xtpKopf.Name Then uctName.Focus()
-            Case xtpMainArbeitsauftrag.Name : If ArbeitsAuftrag_StartEdit() Then Call EnableButtons(False)
-            Case xtpMainVollzug.Name : If Vollzug_StartEdit() Then Call EnableButtons(False)
-            Case xtpMainAuftrag.Name : Call Auftrag_StartEdit()
+            Case xtpMainArbeitsauftrag.Name : If ArbeitsAuftrag_StartEdit(False) Then Call EnableButtons(False)
+            Case xtpMainVollzug.Name : If Vollzug_StartEdit(False) Then Call EnableButtons(False)
+            Case xtpMainAuftrag.Name : Call Auftrag_StartEdit(False)
             Case Else : Exit Sub
         End Select
         ' The EDIT add-on only runs when edit mode was actually entered; StartEdit may refuse it.

@@ -827,7 +827,7 @@ Public Class ucOBRINO_Flache
             If intResult = 0 Then
 
                 intResult = 0
-                C_Layout.ExecuteFormatSQL(tblGemarkung, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
+                LanviVo.C_Layout.ExecuteFormatSQL(tblGemarkung, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
                                                                           {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                                                           {"DATUM_ANDERUNG", "GETDATE()"},
                                                                           {strField_FK, Id_Kopf},
@@ -846,7 +846,7 @@ Public Class ucOBRINO_Flache
             Dim intResult As Integer = C_Data.Table("SELECT ID FROM " & tblWalton & " WHERE " & strField_FK & " = " & Id_Kopf & " AND ID_T_QUASATOR = " & i_WO).Rows.Count
             If intResult = 0 Then
                 intResult = 0
-                C_Layout.ExecuteFormatSQL(tblWalton, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
+                LanviVo.C_Layout.ExecuteFormatSQL(tblWalton, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
                                                                        {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                                                        {"DATUM_ANDERUNG", "GETDATE()"},
                                                                        {strField_FK, Id_Kopf},
@@ -940,7 +940,7 @@ Public Class ucOBRINO_Flache
                         Dim intResult As Integer = C_Data.Table("SELECT ID FROM " & tblNAME & " WHERE " & strField_FK & " = " & Id_Kopf & " AND ID_T_GEMARKUNG = " & IDGemarkung).Rows.Count
                         If intResult = 0 Then
                             intResult = 0
-                            C_Layout.ExecuteFormatSQL(tblNAME, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
+                            LanviVo.C_Layout.ExecuteFormatSQL(tblNAME, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
                                                                                  {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                                                                  {"DATUM_ANDERUNG", "GETDATE()"},
                                                                                  {strField_FK, Id_Kopf},
@@ -978,7 +978,7 @@ Public Class ucOBRINO_Flache
                         Dim intResult As Integer = C_Data.Table("SELECT ID FROM " & tblNAME & " WHERE " & strField_FK & " = " & Id_Kopf & " AND ID_T_QUASATOR = " & IDQuasator).Rows.Count
                         If intResult = 0 Then
                             intResult = 0
-                            C_Layout.ExecuteFormatSQL(tblNAME, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
+                            LanviVo.C_Layout.ExecuteFormatSQL(tblNAME, "ID", intResult, {{"ID_USERS", C_SharedData.ID_User},
                                                                                  {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                                                                  {"DATUM_ANDERUNG", "GETDATE()"},
                                                                                  {strField_FK, Id_Kopf},
