@@ -58,4 +58,14 @@ Public Class C_File
         End Select
     End Function
 
+    ''' <summary>
+    ''' The whole text of a file, as the text imports (C_Imp_WFP, C_Imp_Steh) read it before splitting it into lines.
+    ''' With pAnsi the file is read in the Windows ANSI code page (1252) that the devices write; otherwise as UTF-8,
+    ''' a byte order mark deciding when present.
+    ''' </summary>
+    Public Shared Function GetFileContent(ByVal pFileName As String, ByVal pAnsi As Boolean) As String
+        If pAnsi Then Return File.ReadAllText(pFileName, System.Text.Encoding.GetEncoding(1252))
+        Return File.ReadAllText(pFileName, System.Text.Encoding.UTF8)
+    End Function
+
 End Class

@@ -707,7 +707,7 @@ ByRef pArrayListMengeEinh As ArrayList, insertInExistHAB_KOPF As Boolean) As Int
                                                     ' The ATTO quantity is passed only when the unit is
                                                     ' the ATTO unit. An empty factor means the quantity
                                                     ' cannot be converted and gives 3.
-                                                    Dim Ufakt As String = (New MidetorNGcHAB.C_hab).GetUfakt(CStr(ID_T_Me), CStr(IIf(ID_T_Holzart = 0, "", ID_T_Holzart)), CStr(ID_T_Holzsorte), CStr(IIf(ID_T_Gkl = 0, "", ID_T_Gkl)), "", "", TG_PROZENT, CStr(IIf(ID_T_Me = IdT_Me_Atto, vPOS_VERR_MENGE, "")), "", vPOS_VERR_MENGE, "")
+                                                    Dim Ufakt As String = (New WfpTimber.TimberCalculator).GetUfakt(CStr(ID_T_Me), CStr(IIf(ID_T_Holzart = 0, "", ID_T_Holzart)), CStr(ID_T_Holzsorte), CStr(IIf(ID_T_Gkl = 0, "", ID_T_Gkl)), "", "", TG_PROZENT, CStr(IIf(ID_T_Me = IdT_Me_Atto, vPOS_VERR_MENGE, "")), "", vPOS_VERR_MENGE, "")
 
                                                     If Ufakt = "" Then
                                                         IRC = 3
@@ -1347,7 +1347,7 @@ ByRef pArrayListMengeEinh As ArrayList, insertInExistHAB_KOPF As Boolean) As Int
     Private Sub SaveIND(bolIsAutomat As Boolean, pUploadFilesID As Integer, pIdHabKopf As Integer, pIdHabLosKopf As Integer, pIdPolter As Integer, pVPRO_ID As Integer,
 ByRef pArrListRet As ArrayList, pSplash As String)
 
-        Dim hab As New MidetorNGcHAB.C_hab, strSql As String
+        Dim hab As New WfpTimber.TimberCalculator, strSql As String
 
         '!!! ID_T_STKL kann man nicht setzen, da der Betrag unterschiedlich ist!
         strSql = "Select JALVEVIA_VDETAIL_IND.POS_ID,JALVEVIA_VDETAIL_IND.ID_T_HOLZART,JALVEVIA_VDETAIL_IND.ID_T_GKL,JALVEVIA_VDETAIL_IND.ID_T_ME,JALVEVIA_VDETAIL_IND.ID_T_ERFASSUNGSART, " &

@@ -86,6 +86,11 @@ Partial Public Class F_BEVImpGPX
         AddHandler ucMap.Map_TooltipVisibilityChanged, AddressOf yx
     End Sub
 
+    ' Keeps the tooltip switch of the map for the next map shown.
+    Private Sub yx(pVisible As Boolean)
+        C_Map.SetTooltipVisibility(pVisible)
+    End Sub
+
 #End Region
 
 End Class

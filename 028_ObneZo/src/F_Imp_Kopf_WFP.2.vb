@@ -103,7 +103,7 @@ Partial Public Class F_Imp_Kopf_WFP
         Using F As New CalneRio.F_ModelsDX
             ' Models is evaluated here, so the model dialog receives the grid content as it stands
             ' now.
-            F.Run(strRelation, Models, IdModels)
+            F.Run(strRelation, Models, IdModels, Nothing)
         End Using
         ' Refresh
         InitModelle(IdModels)

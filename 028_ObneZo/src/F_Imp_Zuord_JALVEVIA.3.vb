@@ -264,7 +264,7 @@ Partial Public Class F_Imp_Zuord_JALVEVIA
 
         ' The relation name must equal the one passed to wfp_MODELS_REL_SEL in InitModelle, or
         ' saved models do not appear in the menu.
-        Call pFrm.Run("IMPORT_IMPORTFHP", Me.Models, pIdmodels)
+        Call pFrm.Run("IMPORT_IMPORTFHP", Me.Models, pIdmodels, Nothing)
 
         pFrm.Dispose()
         pFrm = Nothing

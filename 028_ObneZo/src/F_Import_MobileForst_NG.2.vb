@@ -38,7 +38,7 @@ Partial Public Class F_Import_MobileForst_NG
         ' A previous import leaves a copy in the "importiert" subfolder of the file's own folder.
         ' For "C:\In\a.xml" the check is "C:\In\importiert\a.xml", because the Mid part keeps the
         ' leading backslash.
-        If System.IO.File.Exists(Left(FileName, InStrRev(FileName, "\")) + "importiert" + Mid(FileName, InStrRev(FileName, "\"))) Then
+        If System.IO.File.Exists(Strings.Left(FileName, InStrRev(FileName, "\")) + "importiert" + Mid(FileName, InStrRev(FileName, "\"))) Then
             ' Only the No answer moves the file aside. Any other answer falls through and shows
             ' the file again.
             If Meldung("SI-FS-01{" + Mid(FileName, InStrRev(FileName, "\") + 1) + "}", ucMssgBoxTyp.OKCancel, "", "") = MsgBoxResult.No Then
@@ -46,7 +46,7 @@ Partial Public Class F_Import_MobileForst_NG
                     ' The file is copied to the "abgewiesen" subfolder before it is deleted, so a
                     ' failed copy leaves the original in place. Overwrite is on, so rejecting the
                     ' same file name again replaces the earlier copy.
-                    System.IO.File.Copy(FileName, Left(FileName, InStrRev(FileName, "\")) + "abgewiesen" + Mid(FileName, InStrRev(FileName, "\")), True)
+                    System.IO.File.Copy(FileName, Strings.Left(FileName, InStrRev(FileName, "\")) + "abgewiesen" + Mid(FileName, InStrRev(FileName, "\")), True)
                     System.IO.File.Delete(FileName)
                 Catch
                     Meldung(Err.Description, ucMssgBoxTyp.OKInformation, "", "")

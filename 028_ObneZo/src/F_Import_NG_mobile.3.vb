@@ -7,6 +7,8 @@ Imports DorlaVex.C_Data
 Imports GalleZa
 Imports LanreTo
 Imports WfpNGgen.C_Selection
+Imports JalviVia.C_GridDX
+Imports JalviVia.C_PositionXML
 
 Partial Public Class F_Import_NG_mobile
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -179,7 +179,7 @@ Partial Public Class F_Import_Vertrag
                             .ShowAuswahlOhneButton = True
                             ' On success the chosen address ID comes back in tmpString and is
                             ' written to the focused row as an integer.
-                            If .Run(False, tmpString, $"ADR_{ADR_TYP}_HELP", ,
+                            If .Run(False, tmpString, $"ADR_{ADR_TYP}_HELP", "",
                                                       IIf(gvImpFile.GetFocusedRowCellValue("ACL_EMPTY"), 0, ID_ACL)) Then
                                 gvImpFile.SetFocusedRowCellValue("ID_ADR_KU", CInt(tmpString))
                             End If
@@ -198,7 +198,7 @@ Partial Public Class F_Import_Vertrag
                 If e.KeyCode = Keys.ControlKey Then
 
                     tmpString = CType(sender, DevExpress.XtraEditors.LookUpEdit).EditValue.ToString
-                    If GridHelp(Parent.Parent.Parent, , tmpString, "SELECT ID,LANG FROM T_ABSCHLAG_TYP") Then
+                    If GridHelp(Parent.Parent.Parent, "", tmpString, "SELECT ID,LANG FROM T_ABSCHLAG_TYP") Then
                         CType(sender, DevExpress.XtraEditors.LookUpEdit).EditValue = CInt(tmpString)
                     End If
 
@@ -257,7 +257,7 @@ Partial Public Class F_Import_Vertrag
         ' The layout is saved on every close, before the window is handed back together with the
         ' change flag.
         Call SaveFormDX(Me)
-        Call MDIFormClose(Me.Handle, bolChange)
+        Call MDIFormClose(Me.Handle, bolChange, 0)
     End Sub
 
     Private Sub gvMain1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles gvImpFile.KeyPress

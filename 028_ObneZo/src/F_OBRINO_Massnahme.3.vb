@@ -72,7 +72,7 @@ Partial Public Class F_OBRINO_Massnahme
                 Next
 
                 If xtcMain.SelectedTabPage Is Nothing Then
-                    Meldung("FE-G1-25", ucMssgBoxTyp.Ok, "", "")
+                    C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Ok, "", "")
                     Return
                 End If
             End If

@@ -15,6 +15,7 @@ Imports ObraBex
 Imports DorlaVex
 Imports CalneRio
 Imports WfpNGgen
+Imports JalviVia.C_GridDX
 
 Partial Public Class F_OBRINO_Massnahme
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

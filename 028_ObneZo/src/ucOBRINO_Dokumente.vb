@@ -101,7 +101,7 @@ Public Class ucOBRINO_Dokumente
             Exit Sub
         End If
         'Pfad anpassen
-        If Right(strDir, 1) = "\" Then
+        If Strings.Right(strDir, 1) = "\" Then
             strDir = strDir.Substring(0, strDir.Length - 1)
         End If
         Dim ImageBt() As Byte = gvDoc.GetDataRow(gvDoc.FocusedRowHandle)("DOKUMENT_FILE")

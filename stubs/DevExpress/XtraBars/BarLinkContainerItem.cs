@@ -4,13 +4,7 @@ using System.ComponentModel;
 namespace DevExpress.XtraBars
 {
     /// <summary>An item that holds the links of other items.</summary>
-    public class BarLinkContainerItem : BarItem
+    public class BarLinkContainerItem : BarCustomContainerItem
     {
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
-        public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
-        public void AddItems(BarItem[] items) { foreach (var item in items) AddItem(item); }
     }
 }

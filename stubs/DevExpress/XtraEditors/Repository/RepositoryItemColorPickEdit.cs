@@ -8,5 +8,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         public Color AutomaticColor { get; set; }
         public ColorDialogType ColorDialogType { get; set; }
+        /// <summary>The color shown for an empty value.</summary>
+        public Color NullColor { get; set; }
     }
 }

@@ -27,6 +27,8 @@ namespace DevExpress.XtraGrid.Views.Base
 
         /// <summary>The visible columns in their order.</summary>
         public GridColumnReadOnlyCollection VisibleColumns { get { return new GridColumnReadOnlyCollection(Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList()); } }
+        /// <summary>The visible column at that place of the visible order; null when there is none.</summary>
+        public GridColumn GetVisibleColumn(int visibleIndex) { var l = VisibleColumns; return visibleIndex >= 0 && visibleIndex < l.Count ? l[visibleIndex] : null; }
 
         internal void SetVisibleIndex(GridColumn column, int index)
         {
