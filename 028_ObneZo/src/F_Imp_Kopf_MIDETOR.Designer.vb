@@ -1,4 +1,4 @@
-Partial Class F_Imp_Kopf_MIDETOR
+Partial Class F_Imp_Kopf_WFP
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
@@ -7,7 +7,7 @@ Partial Class F_Imp_Kopf_MIDETOR
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         components = New ComponentModel.Container()
-        Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(F_Imp_Kopf_MIDETOR))
+        Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(F_Imp_Kopf_WFP))
         RibbonControl = New DevExpress.XtraBars.Ribbon.RibbonControl()
         bbiModelle = New DevExpress.XtraBars.BarButtonItem()
         bsiModelle = New DevExpress.XtraBars.BarSubItem()
@@ -743,24 +743,5 @@ Partial Class F_Imp_Kopf_MIDETOR
         ResumeLayout(False)
         PerformLayout()
     End Sub
-
-    Private components As System.ComponentModel.IContainer
-    Friend WithEvents RibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
-    Friend WithEvents bbiModelle As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
-    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
-    Friend WithEvents rpgKonfiguration As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
-    Friend WithEvents sbDel As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents sbAdd As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents gcMain As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents gcform As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
-    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
 
 End Class

@@ -4,6 +4,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports ValvaLia
 Imports JalviVia
 Imports DorlaVex
+Imports DorlaVex.C_Data
 Imports WfpLocCore
 Imports LanviVo
 Imports WfpLocCore.C_Loc

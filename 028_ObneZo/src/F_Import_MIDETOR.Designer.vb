@@ -1,4 +1,4 @@
-Partial Class F_Import_MIDETOR
+Partial Class F_Import_WFP
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
@@ -7,7 +7,7 @@ Partial Class F_Import_MIDETOR
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(F_Import_MIDETOR))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(F_Import_WFP))
         Me.rcMain = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.bbiZuordnungHabDaten = New DevExpress.XtraBars.BarButtonItem()
         Me.BarButtonItem2 = New DevExpress.XtraBars.BarButtonItem()
@@ -819,30 +819,5 @@ Partial Class F_Import_MIDETOR
         Me.PerformLayout()
 
     End Sub
-
-    Private components As System.ComponentModel.IContainer
-    Friend WithEvents bbiZuordnungHabDaten As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bsiModelle As DevExpress.XtraBars.BarSubItem
-    Friend WithEvents bbiZuordnungKopfDaten As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bbiDetail As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bbiImport As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents bbiClose As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rpMainMenu As DevExpress.XtraBars.Ribbon.RibbonPage
-    Friend WithEvents rpgZuordnungHabDaten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rpgZuordnungKopfDaten As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rpgSpecialAktionen As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rpgClose As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents RibbonStatusBar As DevExpress.XtraBars.Ribbon.RibbonStatusBar
-    Friend WithEvents gcMain As DevExpress.XtraEditors.GroupControl
-    Friend WithEvents gcHAB As DevExpress.XtraGrid.GridControl
-    Friend WithEvents RepositoryItemCalcEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
-    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents gcImpFile As DevExpress.XtraGrid.GridControl
-    Friend WithEvents gvImpFile As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents RepositoryItemCalcEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
-    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend WithEvents svgImageSmall As DevExpress.Utils.SvgImageCollection
-    Friend WithEvents svgImageLarge As DevExpress.Utils.SvgImageCollection
 
 End Class

@@ -1,11 +1,5 @@
-Partial Public Class F_Import_MIDETOR
+Partial Public Class F_Import_WFP
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-    Private ReadOnly ColString As Collection
-
-    Friend WithEvents rcMain As DevExpress.XtraBars.Ribbon.RibbonControl
-    Friend WithEvents bsiKopfModelle As DevExpress.XtraBars.BarSubItem
-    Friend WithEvents gvHAB As DevExpress.XtraGrid.Views.Grid.GridView
 
     Private Sub InitKopfModelle(ByVal pIdModels As Integer)
 
@@ -62,29 +56,6 @@ Partial Public Class F_Import_MIDETOR
             bsiKopfModelle.Name = e.Item.Name
         End If
 
-    End Sub
-
-
-    Private Sub gcHAB_Click(sender As Object, e As EventArgs) Handles gcHAB.Click
-
-    End Sub
-
-    Private Sub gvHAB_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvHAB.CustomDrawCell
-
-        ' Negative handles are not data rows, so they keep the default look.
-        If Not e.RowHandle < 0 Then
-
-            Dim value As String = sender.GetRowCellValue(e.RowHandle, "IS_IMP").ToString()
-            ' Only the text "1" marks a row as imported.
-            If value = "1" Then
-                DirectCast(e.Cell, DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo).Appearance.BackColor = Color.LightGreen
-            End If
-        End If
-    End Sub
-
-
-    Private Sub gvImpFile_HiddenEditor(sender As Object, e As EventArgs) Handles gvImpFile.HiddenEditor
-        Me.gvHAB.Focus()
     End Sub
 
 

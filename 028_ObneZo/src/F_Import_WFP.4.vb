@@ -47,7 +47,7 @@ Partial Public Class F_Import_WFP
 
         ' A non-empty name from the assignment replaces the ZIEL of every checked row, so all rows
         ' go into one list.
-        Dim strNewName As String = cl_Imp.GetHabNameWfp_Zuord
+        Dim strNewName As String = cl_Imp.GetHabNameMidetor_Zuord
 
         ' The first pass only checks fields for each checked row. Any -1 stops before lists are
         ' deleted or created.
