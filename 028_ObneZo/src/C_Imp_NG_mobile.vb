@@ -69,7 +69,7 @@ Partial Public Class C_Imp_NG_mobile
 
         ' One converter instance is reused for every imported row.
         Dim c_HAB_UFakt As New c_HAB_UFakt
-        Dim clhab As c_hab
+        Dim clhab As New WfpTimber.TimberCalculator
 
         Dim ID_ADR_WB As Integer
         ' 0 means the import has no owner. This decides how forest locations are matched and
