@@ -4,6 +4,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports ValvaLia
 Imports JalviVia
 Imports DorlaVex
+Imports DorlaVex.C_Data
 Imports WfpLocCore
 Imports LanviVo
 Imports WfpLocCore.C_Loc
@@ -103,7 +104,7 @@ Partial Public Class F_Imp_Kopf_WFP
         Using F As New CalneRio.F_ModelsDX
             ' Models is evaluated here, so the model dialog receives the grid content as it stands
             ' now.
-            F.Run(strRelation, Models, IdModels)
+            F.Run(strRelation, Models, IdModels, Nothing)
         End Using
         ' Refresh
         InitModelle(IdModels)
