@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.LinksRibbonPageGroup.
+namespace DevExpress.XtraRichEdit.UI
+{
+    public class LinksRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}

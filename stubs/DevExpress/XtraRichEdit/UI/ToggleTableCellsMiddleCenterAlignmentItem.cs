@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.ToggleTableCellsMiddleCenterAlignmentItem.
+namespace DevExpress.XtraRichEdit.UI
+{
+    /// <summary>A rich-edit check bar item; the stand-in's rich edit control takes no formatting command, so it only keeps its state and raises ItemClick.</summary>
+    public class ToggleTableCellsMiddleCenterAlignmentItem : DevExpress.XtraBars.BarCheckItem
+    {
+    }
+}
