@@ -118,7 +118,7 @@ Partial Public Class F_News
 
         If Not IsDBNull(dr.Item("HTML_TEXT")) Then
             Dim ms As New System.IO.MemoryStream(CType(dr("HTML_TEXT"), Byte()))
-            Me.recNews.Document.LoadDocument(ms, DocumentFormat.Html)
+            Me.recNews.Document.LoadDocument(ms, DevExpress.XtraRichEdit.DocumentFormat.Html)
         End If
 
     End Sub

@@ -240,7 +240,7 @@ Partial Public Class F_NewsEdit
         iId = CInt(ID)
 
         Dim stream As New MemoryStream()
-        recNews.Document.SaveDocument(stream, DocumentFormat.Html)
+        recNews.Document.SaveDocument(stream, DevExpress.XtraRichEdit.DocumentFormat.Html)
         Dim sql As String = "UPDATE NEWS SET HTML_TEXT = @p_ric "
         ' The "0" prefix keeps the SQL valid; for example, an iId of 57 gives "ID = 057".
         sql &= " WHERE ID = 0" & iId
@@ -381,7 +381,7 @@ Partial Public Class F_NewsEdit
                 ' Without stored HTML, recNews stays empty from the reset above.
                 If IsDBNull(.Item("HTML_TEXT")) = False Then
                     Dim stream As New MemoryStream(CType(.Item("HTML_TEXT"), Byte()))
-                    recNews.Document.LoadDocument(stream, DocumentFormat.Html)
+                    recNews.Document.LoadDocument(stream, DevExpress.XtraRichEdit.DocumentFormat.Html)
                 End If
 
                 Dim oDS As DataTable = C_Data.Table("SELECT  ID_T_NEWS_TARGETS" &

@@ -36,6 +36,7 @@ Inherits DevExpress.XtraBars.Ribbon.RibbonForm
     Private components As System.ComponentModel.IContainer
 
     Private bolChange As Boolean = False
+    Private bolReadOnly As Boolean
     ''' <summary>
     ''' Holds -1 until a news category id is assigned for updating.
     ''' </summary>

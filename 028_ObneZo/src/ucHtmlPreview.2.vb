@@ -235,7 +235,7 @@ Partial Public Class ucHtmlPreview
         End Select
 
         If title <> "" Then
-            Return $"<h2 class=""field-title""><img src=""{strTitelTyp}"" class=""title-icon"" />{title}</h2>" & vbNewLine
+            Return $"<h2 class=""field-title""{If(gHTML_TableTitleColor <> "", $" style=""color:{gHTML_TableTitleColor}""", "")}><img src=""{strTitelTyp}"" class=""title-icon"" />{title}</h2>" & vbNewLine
         End If
         Return ""
     End Function
@@ -540,6 +540,18 @@ Partial Public Class ucHtmlPreview
                             </div>"
 
     End Function
+    ''' <summary>
+    ''' Written from its caller above: the HTML control shows images by name from imgCollection, so an
+    ''' embedded base64 picture is added there under a name of its own and the tag's src names it.
+    ''' </summary>
+    Private Function replaceImage(m As Match) As String
+        Dim imageKey As String = "rtfimage" & imgCollection.Images.Count
+        Using ms As New MemoryStream(Convert.FromBase64String(m.Groups(1).Value))
+            ImageAdd(imageKey, New System.Drawing.Bitmap(System.Drawing.Image.FromStream(ms)))
+        End Using
+        Return Regex.Replace(m.Value, "src\s*=\s*""[^""]*""", "src=""" & imageKey & """")
+    End Function
+
     Private Function htmlContent_AddCard(caption As String, dtTable As DataTable) As String
         If dtTable.Rows.Count = 0 Then Return ""
 

@@ -7,6 +7,9 @@ Imports LanviVo
 Partial Public Class ucHtmlPreview
     Inherits DevExpress.XtraEditors.XtraUserControl
 
+    ''' <summary>The colour of the section titles (htmlContent_AddTitle); a generator sets it before it runs the helpers, "" keeps the style sheet's.</summary>
+    Private gHTML_TableTitleColor As String = ""
+
 #Region "HTML Generatoren pro Tabelle"
 
 

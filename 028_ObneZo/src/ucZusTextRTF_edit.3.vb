@@ -16,7 +16,7 @@ Partial Public Class ucZusTextRTF_edit
 
         Dim stream As New System.IO.MemoryStream()
         ' ToArray returns the whole stream, so the stream position after saving does not matter.
-        recRich.Document.SaveDocument(stream, DocumentFormat.Rtf)
+        recRich.Document.SaveDocument(stream, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
 
         Dim strSelector As String = "0"
         Select Case strTable

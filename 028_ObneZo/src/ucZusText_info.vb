@@ -6,6 +6,8 @@ Imports CalbeTra
 Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Layout
 Imports MidetorLocCore
 Imports CalneRio
 

@@ -46,6 +46,16 @@ Namespace GenDataPreview
         Header = 6
         FieldList = 7
         Spacer = 8
+        ''' <summary>Other names of the same kinds, as the preview editor (028 F_HtmlPreviewEdit) names them.</summary>
+        [Default] = Field
+        GridViewSqlSection = Field
+        CardList = Card
+        ListViewSqlSection = Card
+        EnumerationListSqlSection = List
+        TableSqlSection = Table
+        PlainTextSection = Text
+        Sql = CustomSQL
+        SQLCommand = CustomSQL
     End Enum
 
 End Namespace

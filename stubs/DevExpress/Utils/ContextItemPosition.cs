@@ -2,5 +2,5 @@
 
 namespace DevExpress.Utils
 {
-    public enum ContextItemPosition { Default, Near, Center, Far }
+    public enum ContextItemPosition { Default, Near, Center, Far, Left = Near }
 }

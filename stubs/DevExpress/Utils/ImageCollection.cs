@@ -14,6 +14,8 @@ namespace DevExpress.Utils
         public ImageCollection(IContainer container) { container?.Add(this); }
         public Size ImageSize { get; set; } = new Size(16, 16);
         public ImageCollectionImages Images { get; } = new ImageCollectionImages();
+        public DefaultBoolean IsDpiAware { get; set; }
+        public void Clear() { Images.Clear(); }
         /// <summary>Loads the images of a stored image strip.</summary>
         public ImageCollectionStreamer ImageStream
         {

@@ -1,5 +1,5 @@
 // Stand-in for the DevExpress library: DevExpress.XtraRichEdit.PrintPreviewFormKind.
 namespace DevExpress.XtraRichEdit
 {
-    public enum PrintPreviewFormKind { Standard, Ribbon }
+    public enum PrintPreviewFormKind { Standard, Ribbon, Bars }
 }

@@ -43,6 +43,23 @@ namespace DevExpress.XtraRichEdit
         public DocumentLayoutUnit LayoutUnit { get; set; }
         /// <summary>Read-only: the text box takes no input.</summary>
         public bool ReadOnly { get { return Document.Box.ReadOnly; } set { Document.Box.ReadOnly = value; } }
+        float Dpi(bool x) { using (var g = CreateGraphics()) return x ? g.DpiX : g.DpiY; }
+        public float DpiX { get { return Dpi(true); } }
+        public float DpiY { get { return Dpi(false); } }
+        /// <summary>The character position under a point given in document units, or Nothing outside the text.</summary>
+        public DevExpress.XtraRichEdit.API.Native.DocumentPosition GetPositionFromPoint(System.Drawing.Point documentPoint)
+        {
+            var p = DevExpress.Office.Utils.Units.DocumentsToPixels(documentPoint, DpiX, DpiY);
+            if (!Document.Box.ClientRectangle.Contains(p)) return null;
+            return new DevExpress.XtraRichEdit.API.Native.DocumentPosition(Document.Box.GetCharIndexFromPosition(p));
+        }
+        /// <summary>The bounds of the character at a position, in document units.</summary>
+        public System.Drawing.Rectangle GetBoundsFromPosition(DevExpress.XtraRichEdit.API.Native.DocumentPosition pos)
+        {
+            var p = Document.Box.GetPositionFromCharIndex(pos.ToInt());
+            return DevExpress.Office.Utils.Units.PixelsToDocuments(new System.Drawing.Rectangle(p, new System.Drawing.Size(1, Document.Box.Font.Height)), DpiX, DpiY);
+        }
+        public void ScrollToCaret() { Document.Box.ScrollToCaret(); }
         protected override void Dispose(bool disposing) { if (disposing) Document.Box.Dispose(); base.Dispose(disposing); }
     }
 }

@@ -17,5 +17,7 @@ namespace DevExpress.XtraRichEdit
         public HorizontalScrollbarOptions HorizontalScrollbar { get; } = new HorizontalScrollbarOptions();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public PrintingOptions Printing { get; } = new PrintingOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public DevExpress.XtraRichEdit.Export.RichEditDocumentExportOptions Export { get; } = new DevExpress.XtraRichEdit.Export.RichEditDocumentExportOptions();
     }
 }

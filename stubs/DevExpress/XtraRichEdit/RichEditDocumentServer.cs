@@ -9,6 +9,7 @@ namespace DevExpress.XtraRichEdit
     public class RichEditDocumentServer : IDisposable
     {
         public DevExpress.XtraRichEdit.API.Native.Document Document { get; } = new DevExpress.XtraRichEdit.API.Native.Document();
+        public RichEditControlOptions Options { get; } = new RichEditControlOptions();
         public string Text { get { return Document.Box.Text; } set { Document.Box.Text = value; } }
         public string RtfText { get { return Document.Box.Rtf; } set { Document.Box.Rtf = value; } }
         private string html;

@@ -14,6 +14,8 @@ namespace DevExpress.XtraBars.Ribbon
         public bool ShowCaptionButton { get; set; } = true;
         public bool AllowTextClipping { get; set; } = true;
         public string Name { get; set; } = "";
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+        public RibbonPageGroupItemsLayout ItemsLayout { get; set; }
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;

@@ -5,5 +5,8 @@ namespace DevExpress.XtraRichEdit.Export
     public class HtmlDocumentExporterOptions
     {
         public System.Text.Encoding Encoding { get; set; } = System.Text.Encoding.UTF8;
+        public bool EmbedImages { get; set; }
+        public DevExpress.XtraRichEdit.Export.Html.CssPropertiesExportType CssPropertiesExportType { get; set; }
+        public DevExpress.XtraRichEdit.Export.Html.ExportRootTag ExportRootTag { get; set; }
     }
 }

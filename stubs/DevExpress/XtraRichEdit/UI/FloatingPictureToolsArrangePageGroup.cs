@@ -1,8 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.FloatingPictureToolsArrangePageGroup.
 namespace DevExpress.XtraRichEdit.UI
 {
-    /// <summary>A rich-edit sub-menu bar item.</summary>
-    public class FloatingPictureToolsArrangePageGroup : DevExpress.XtraBars.BarSubItem
+    public class FloatingPictureToolsArrangePageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
     {
     }
 }

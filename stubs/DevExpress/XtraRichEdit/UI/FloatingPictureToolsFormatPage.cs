@@ -1,8 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.FloatingPictureToolsFormatPage.
 namespace DevExpress.XtraRichEdit.UI
 {
-    /// <summary>A rich-edit bar item; the stand-in's rich edit control takes no formatting command, so it only raises ItemClick.</summary>
-    public class FloatingPictureToolsFormatPage : DevExpress.XtraBars.BarButtonItem
+    public class FloatingPictureToolsFormatPage : DevExpress.XtraBars.Ribbon.RibbonPage
     {
     }
 }

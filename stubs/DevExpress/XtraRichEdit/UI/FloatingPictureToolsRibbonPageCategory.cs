@@ -1,7 +1,10 @@
 // Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.FloatingPictureToolsRibbonPageCategory.
 namespace DevExpress.XtraRichEdit.UI
 {
+    /// <summary>A rich-edit ribbon page category, tied to its control; shown by its form.</summary>
     public class FloatingPictureToolsRibbonPageCategory : DevExpress.XtraBars.Ribbon.RibbonPageCategory
     {
+        public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
+        public RichEditControl Control { get; set; }
     }
 }

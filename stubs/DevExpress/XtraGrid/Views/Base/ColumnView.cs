@@ -66,6 +66,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
         public int DataRowCount { get { return RowCount; } }
         public int GetRowHandle(int listSourceIndex) { return listSourceIndex; }
+        /// <summary>The data source index of a row: the stand-in's rows stand in data source order, as GetRowHandle says.</summary>
+        public int GetDataSourceRowIndex(int rowHandle) { return rowHandle; }
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
         public object GetRow(int rowHandle) { return IsValidRowHandle(rowHandle) ? DataList[rowHandle] : null; }
         public DataRow GetDataRow(int rowHandle) { var v = GetRow(rowHandle) as DataRowView; return v == null ? null : v.Row; }

@@ -23,6 +23,12 @@ namespace DevExpress.XtraGrid.Views.Tile
             ItemCustomize?.Invoke(this, new TileViewItemCustomizeEventArgs(item));
             return item;
         }
+        /// <summary>The tile (row) at a client point of the grid, as the view's rows are hit-tested.</summary>
+        public DevExpress.XtraGrid.Views.Tile.ViewInfo.TileViewHitInfo CalcHitInfo(int x, int y)
+        {
+            var h = CalcHitInfo(new System.Drawing.Point(x, y));
+            return new DevExpress.XtraGrid.Views.Tile.ViewInfo.TileViewHitInfo { HitPoint = h.HitPoint, RowHandle = h.RowHandle, HitTest = h.HitTest };
+        }
         public TileViewOptionsTiles OptionsTiles { get; } = new TileViewOptionsTiles();
         public TileViewOptionsKanban OptionsKanban { get; } = new TileViewOptionsKanban();
         public TileViewOptionsList OptionsList { get; } = new TileViewOptionsList();

@@ -13,6 +13,7 @@ namespace DevExpress.XtraGrid.Views.Tile
         public int Width { get; set; }
         public int Height { get; set; }
         public bool TextVisible { get; set; } = true;
+        public System.Drawing.Point TextLocation { get; set; }
         public new DevExpress.XtraEditors.TileItemElementImageOptions ImageOptions { get; } = new DevExpress.XtraEditors.TileItemElementImageOptions();
     }
 }

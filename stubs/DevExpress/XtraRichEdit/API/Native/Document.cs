@@ -9,6 +9,18 @@ namespace DevExpress.XtraRichEdit.API.Native
     public class Document
     {
         internal readonly System.Windows.Forms.RichTextBox Box = new System.Windows.Forms.RichTextBox();
+        /// <summary>The caret: the start of the text box's selection.</summary>
+        public DocumentPosition CaretPosition
+        {
+            get { return new DocumentPosition(Box.SelectionStart); }
+            set { Box.Select(value?.ToInt() ?? 0, 0); }
+        }
+        public DocumentRange InsertText(DocumentPosition pos, string text)
+        {
+            Box.Select(pos?.ToInt() ?? Box.TextLength, 0);
+            Box.SelectedText = text ?? "";
+            return new DocumentRange(pos?.ToInt() ?? 0, (text ?? "").Length);
+        }
         public DocumentRange Range { get { return new DocumentRange(0, Box.TextLength); } }
         public void LoadDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
         {

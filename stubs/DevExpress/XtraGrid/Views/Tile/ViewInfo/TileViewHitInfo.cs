@@ -1,0 +1,9 @@
+// Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Tile.ViewInfo.TileViewHitInfo.
+namespace DevExpress.XtraGrid.Views.Tile.ViewInfo
+{
+    /// <summary>What lies at a point of a tile view: the row of the tile (RowHandle) or none.</summary>
+    public class TileViewHitInfo : DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
+    {
+        public bool InItem { get { return RowHandle >= 0; } }
+    }
+}
