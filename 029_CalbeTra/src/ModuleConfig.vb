@@ -69,6 +69,28 @@ Public Class ModuleConfig
 
     End Function
 
+    ''' <summary>
+    ''' Written from its caller (028 ucHtmlPreview, contract quantities and prices): a stored selection
+    ''' ("colId|kind|values;..." as c_vertrag.IsQuickSelection reads it) as text, each entry as
+    ''' "caption: values" with the caption of its column (kind 4 from, 5 to); an unknown column keeps its id.
+    ''' </summary>
+    Default Public ReadOnly Property Item(ByVal pSelection As String) As String
+        Get
+            Dim parts As New List(Of String)
+            For Each entry As String In If(pSelection, "").Split(";"c)
+                If entry.Trim() = "" Then Continue For
+                Dim f() As String = entry.Split("|"c)
+                Dim colId As Integer
+                Dim caption As String = If(Integer.TryParse(f(0), colId), GetCaptionByColId(colId), "")
+                If caption = "" Then caption = f(0)
+                Dim kind As String = If(f.Length > 1, f(1), "")
+                Dim values As String = If(f.Length > 2, f(2), kind)
+                parts.Add(caption & ": " & If(kind = "4" AndAlso f.Length > 2, ">= ", If(kind = "5" AndAlso f.Length > 2, "<= ", "")) & values)
+            Next
+            Return String.Join("; ", parts)
+        End Get
+    End Property
+
     Public Overrides Function ToString() As String
 
         Return ModuleTag & String.Format(" - [Columns: {0}]", Columns.Count)

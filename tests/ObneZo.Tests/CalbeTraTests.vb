@@ -141,4 +141,13 @@ Public Class CalbeTraTests
         Assert.Equal("N'O''Brien'", "O'Brien".ToSQL)
     End Sub
 
+    <Fact>
+    Public Sub ModuleConfig_SelectionAsTextNamesTheColumns()
+        Dim cfg As New ModuleConfig()
+        cfg.AddColumn(New ModuleConfigColumn(57, "Holzart"))
+        cfg.AddColumn(New ModuleConfigColumn(64, "Länge"))
+        Assert.Equal("Holzart: FI,KI; Länge: >= 4; 99: x", cfg("57|8|FI,KI;64|4|4;;99|8|x"))
+        Assert.Equal("", cfg(Nothing))
+    End Sub
+
 End Class
