@@ -5,4 +5,5 @@ namespace DevExpress.Utils
     {
         Default, None, Character, Word, EllipsisCharacter, EllipsisWord, EllipsisPath
     }
+    public enum Trimming { Default, None, Character, Word, EllipsisCharacter, EllipsisWord, EllipsisPath }
 }
