@@ -5,5 +5,4 @@ namespace DevExpress.Utils
     {
         Default, None, Character, Word, EllipsisCharacter, EllipsisWord, EllipsisPath
     }
-    public enum Trimming { Default, None, Character, Word, EllipsisCharacter, EllipsisWord, EllipsisPath }
 }

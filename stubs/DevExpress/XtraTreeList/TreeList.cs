@@ -154,8 +154,6 @@ namespace DevExpress.XtraTreeList
         public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, CheckState checkState) { var n = AppendNode(nodeData, parentNode); n.CheckState = checkState; return n; }
         /// <summary>Adds a node as AppendNode(nodeData, parentNode) and keeps tag in its Tag.</summary>
         public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, object tag) { var n = AppendNode(nodeData, parentNode); n.Tag = tag; return n; }
-        /// <summary>Ends the editing of the focused node's text, keeping the text entered.</summary>
-        public void CloseEditor() { if (SelectedNode != null && SelectedNode.IsEditing) SelectedNode.EndEdit(false); }
         /// <summary>The text of the find panel; kept, the tree shows all nodes.</summary>
         public string FindFilterText { get; set; } = "";
         /// <summary>Column filters are not kept by this tree, so there is none to clear.</summary>

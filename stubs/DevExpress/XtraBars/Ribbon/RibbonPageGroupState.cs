@@ -3,7 +3,6 @@
 
 namespace DevExpress.XtraBars.Ribbon
 {
-    public enum RibbonPageGroupState { Auto, Expanded, Collapsed, Large }
     /// <summary>Normal and Large, as older designers write them, show the group expanded.</summary>
     public enum RibbonPageGroupState { Auto, Expanded, Collapsed, Normal = Expanded, Large = Expanded }
 }

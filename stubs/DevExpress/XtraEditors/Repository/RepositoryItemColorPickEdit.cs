@@ -7,7 +7,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemColorPickEdit : RepositoryItemColorEdit
     {
         public Color AutomaticColor { get; set; }
-        public ColorDialogType ColorDialogType { get; set; }
         /// <summary>The color shown for an empty value.</summary>
         public Color NullColor { get; set; }
     }

@@ -13,6 +13,5 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool AllowAddRows { get; set; } = true;
         public bool AllowDeleteRows { get; set; } = true;
         public GridEditingMode EditingMode { get; set; }
-        public bool AllowSmoothScrolling { get; set; }
     }
 }

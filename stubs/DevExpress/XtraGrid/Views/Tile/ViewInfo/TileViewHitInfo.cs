@@ -9,9 +9,5 @@ namespace DevExpress.XtraGrid.Views.Tile.ViewInfo
         public bool InGroup { get { return GroupInfo != null; } }
         public bool InGroupCaption { get; set; }
         public TileViewGroupInfo GroupInfo { get; set; }
-    /// <summary>What lies at a point of a tile view: the row of the tile (RowHandle) or none.</summary>
-    public class TileViewHitInfo : DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
-    {
-        public bool InItem { get { return RowHandle >= 0; } }
     }
 }
