@@ -2,6 +2,7 @@ Imports LanviVo
 Imports DorlaVex
 Imports WfpLocCore
 Imports WfpNGgen
+Imports ObneZo.C_Module
 
 Partial Public Class c_hab
 
@@ -374,7 +375,7 @@ Partial Public Class c_hab
             StatusSql = "UPDATE HAB_KOPF_DEF SET DATUM_ABGESCHLOSSEN = NULL, ID_USERS_ABGESCHLOSSEN = NULL WHERE  ID_HAB_KOPF = " & pIdHabKopf
         End If
         C_Data.ExecuteSQL(StatusSql)
-        C_hab_Log.LogKopf(IIf(pCheckStatus, C_hab_Log.LogAktion.KopfAbgeschlossen, C_hab_Log.LogAktion.KopfMarkOffen), pIdHabKopf)
+        C_hab_Log.LogKopf(IIf(pCheckStatus, C_hab_Log.LogAktion.ABGESCHLOSSEN, C_hab_Log.LogAktion.ABGESCHLOSSEN_RESET), pIdHabKopf)
 
         Return pCheckStatus
     End Function

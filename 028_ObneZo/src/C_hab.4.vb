@@ -52,9 +52,9 @@ Partial Public Class c_hab
 
         If pIsKopf Then
             ' The log entry is written only after the update has run.
-            C_hab_Log.LogKopf(If(pCheckStatus, C_hab_Log.LogAktion.HAB_FREIGEGEBEN_ON, C_hab_Log.LogAktion.HAB_FREIGEGEBEN_OFF), lId)
+            C_hab_Log.LogKopf(If(pCheckStatus, C_hab_Log.LogAktion.FREIGABE, C_hab_Log.LogAktion.FREIGABE_RESET), lId)
         Else
-            C_hab_Log.LogLos(If(pCheckStatus, C_hab_Log.LogAktion.HAB_FREIGEGEBEN_ON, C_hab_Log.LogAktion.HAB_FREIGEGEBEN_OFF), lId)
+            C_hab_Log.LogLos(If(pCheckStatus, C_hab_Log.LogAktion.FREIGABE, C_hab_Log.LogAktion.FREIGABE_RESET), lId)
         End If
 
         Return pCheckStatus
@@ -98,9 +98,9 @@ Partial Public Class c_hab
 
         If pIsKopf Then
             ' The log entry is written only after the update has run.
-            C_hab_Log.LogKopf(If(pCheckStatus, C_hab_Log.LogAktion.HAB_GESPERRT_ON, C_hab_Log.LogAktion.HAB_GESPERRT_OFF), lId)
+            C_hab_Log.LogKopf(If(pCheckStatus, C_hab_Log.LogAktion.GESPERRT, C_hab_Log.LogAktion.GESPERRT_RESET), lId)
         Else
-            C_hab_Log.LogLos(If(pCheckStatus, C_hab_Log.LogAktion.HAB_GESPERRT_ON, C_hab_Log.LogAktion.HAB_GESPERRT_OFF), lId)
+            C_hab_Log.LogLos(If(pCheckStatus, C_hab_Log.LogAktion.GESPERRT, C_hab_Log.LogAktion.GESPERRT_RESET), lId)
         End If
 
         Return pCheckStatus

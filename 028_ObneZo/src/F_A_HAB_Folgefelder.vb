@@ -2,6 +2,8 @@ Imports LanviVo
 Imports DorlaVex
 Imports MidetorLocCore
 Imports CalneRio
+Imports DorlaVex.C_Data
+Imports C_DACHAB = CalneRio.C_FormAction
 
 Public Class F_A_HAB_Folgefelder
     ''' <summary>

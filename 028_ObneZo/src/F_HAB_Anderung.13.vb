@@ -5,6 +5,7 @@ Imports LanviVo
 Imports CalneRio
 Imports ValvaLia
 Imports DevExpress.XtraEditors.DXErrorProvider
+Imports JalviVia
 
 Partial Public Class F_HAB_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

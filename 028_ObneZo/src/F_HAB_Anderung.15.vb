@@ -12,6 +12,7 @@ Imports DorlaVex
 Imports LanreTo
 Imports WfpNGgen
 Imports CylaRa
+Imports SqlClient = Microsoft.Data.SqlClient
 
 Partial Public Class F_HAB_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

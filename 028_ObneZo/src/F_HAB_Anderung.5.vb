@@ -13,6 +13,7 @@ Imports LanviVo.C_SharedData
 Imports CalbeTra.c_format
 Imports DorlaVex.C_Data
 Imports WfpNGcHAB
+Imports ObneZo.c_hab
 
 Partial Public Class F_HAB_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

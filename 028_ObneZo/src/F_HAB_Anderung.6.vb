@@ -2,6 +2,7 @@ Imports LanviVo
 Imports MidetorNGgen
 Imports CalneRio
 Imports DorlaVex
+Imports LanviVo.C_Comm
 
 Partial Public Class F_HAB_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -144,7 +144,7 @@ Partial Public Class F_HAB_Anderung
         If myForm.Run("HAB", arlUnlockFileds, mCfg,
                       C_Loc.MeldungText("IN-HE-10"), C_Loc.MeldungText("IN-AD-05")) Then
             boAendern = True
-            LockFields()
+            LockFields(False)
             EnableButtons(True)
         End If
         ' The chooser is disposed and the layout refreshed whether or not it was confirmed.

@@ -20,6 +20,7 @@ Imports JalviVia
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
+Imports JalviVia.C_GridDX
 
 Public Class F_HAB_CursFolg
 

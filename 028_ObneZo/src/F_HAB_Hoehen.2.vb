@@ -8,6 +8,7 @@ Imports DorlaVex
 Imports DevExpress.XtraEditors
 Imports CalneRio
 Imports LanreTo
+Imports C_Layout = JalviVia.C_Layout
 
 Partial Public Class F_HAB_Hoehen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

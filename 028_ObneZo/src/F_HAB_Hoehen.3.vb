@@ -3,6 +3,7 @@ Imports CalbeTra
 Imports JalviVia
 Imports LanviVo
 Imports ValvaLia
+Imports C_Layout = LanviVo.C_Layout
 
 Partial Public Class F_HAB_Hoehen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

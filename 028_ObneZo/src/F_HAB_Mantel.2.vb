@@ -8,6 +8,7 @@ Imports JalviVia
 Imports ValvaLia
 Imports DorlaVex
 Imports WfpLocCore
+Imports C_Layout = JalviVia.C_Layout
 
 Partial Public Class F_HAB_Mantel
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -7,6 +7,7 @@ Imports ValvaLia
 Imports WfpNGcHAB
 Imports DevExpress.XtraSplashScreen
 Imports Microsoft.Data.SqlClient
+Imports LanviVo.C_Layout
 
 
 Partial Public Class F_HAB_Mantel
@@ -97,7 +98,7 @@ Partial Public Class F_HAB_Mantel
 
             '------------------------------------------------------------
             '---------- update
-            With C_Layout
+            With New C_Layout
                 ' Each column name is paired with the control whose value is written to that
                 ' column of the row with this ID.
                 .ExecuteFormatSQL("HAB_MANTEL", "ID",
@@ -199,7 +200,7 @@ Partial Public Class F_HAB_Mantel
                         ' ID_T_STKL depends on Holzsorte, DM, Rinde Wert and Rindenkennz. It is
                         ' recomputed when any one of them is ticked, even if the others keep their
                         ' stored values.
-                        C_hab.CalculateStkl(strGrpStkl, strGrpKubatur,
+                        WfpTimber.TimberCalculator.CalculateStkl(strGrpStkl, strGrpKubatur,
                                     IIf(uccHolzsorte.ValueChecked, uchHolzsorte.ValueID, Row("ID_T_HOLZSORTE").ToString),
                                     IIf(uccDm.ValueChecked, ucnDm.Text, Row("DM").ToString),
                                     False,
@@ -214,7 +215,7 @@ Partial Public Class F_HAB_Mantel
                     If uccStk.ValueChecked Or uccDm.ValueChecked Or uccLaenge.ValueChecked Or uccRindeWert.ValueChecked Then
                         ' KUBATUR depends on Stk, DM, Laenge and Rinde Wert. It is recomputed per
                         ' row with the same single-item rounding setting the form uses.
-                        strGrpKubatur = C_hab.CalculateRundKubatur(
+                        strGrpKubatur = WfpTimber.TimberCalculator.CalculateRundKubatur(
                                             IIf(uccStk.ValueChecked, ucnStk.Value, Row("STK").ToString),
                                             IIf(uccDm.ValueChecked, ucnDm.Text, Row("DM").ToString),
                                             IIf(uccLaenge.ValueChecked, ucnLaenge.Value, Row("LAENGE").ToString),
@@ -310,7 +311,7 @@ Partial Public Class F_HAB_Mantel
                 If SaveALL() Then
                     gvMantel.OptionsSelection.EnableAppearanceFocusedCell = False
                     gvMantel.OptionsBehavior.Editable = False
-                    RefreshGrid()
+                    RefreshGrid(CInt("0" & gvMantel.GetFocusedRowCellValue("ID")))
                     EnableButtons(True)
                     bolChange = True
                 Else
@@ -363,7 +364,7 @@ Partial Public Class F_HAB_Mantel
             '/////////////////////////////////////////////////
             For i As Integer = 0 To gvMantel.RowCount - 1
                 ' Every row is written, whether or not it was edited.
-                With C_Layout
+                With New C_Layout
                     .ExecuteFormatSQL("HAB_MANTEL", "ID", gvMantel.GetRowCellValue(i, "ID"),
                                                        {{"ID_T_HOLZART", gvMantel.GetRowCellValue(i, "ID_T_HOLZART")},
                                                         {"ID_T_HOLZSORTE", gvMantel.GetRowCellValue(i, "ID_T_HOLZSORTE")},
@@ -453,14 +454,14 @@ Partial Public Class F_HAB_Mantel
     ''' KUBATUR is recalculated each time the piece count, length or bark value changes.
     ''' </summary>
     Private Sub ucnStk_ValueChanged() Handles ucnStk.ValueChanged
-        ucnKubatur.Value = C_hab.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
+        ucnKubatur.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
     End Sub
     Private Sub ucnLaenge_ValueChanged() Handles ucnLaenge.ValueChanged
-        ucnKubatur.Value = C_hab.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
+        ucnKubatur.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
     End Sub
 
     Private Sub ucnRindeWert_ValueChanged() Handles ucnRindeWert.ValueChanged
-        ucnKubatur.Value = C_hab.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
+        ucnKubatur.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(ucnStk.Value, ucnDm.Text, ucnLaenge.Value, ucnRindeWert.Value, False, MengeRundungEinzel)
     End Sub
 
 End Class

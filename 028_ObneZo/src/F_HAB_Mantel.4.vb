@@ -9,7 +9,7 @@ Partial Public Class F_HAB_Mantel
             ' from the entry fields.
             If .FocusedColumn.FieldName = "DM" Or .FocusedColumn.FieldName = "LAENGE" Or .FocusedColumn.FieldName = "RINDE_WERT" Or .FocusedColumn.FieldName = "STK" Then
 
-                .SetFocusedRowCellValue("KUBATUR", MidetorNGcHAB.C_hab.CalculateRundKubatur(.GetFocusedRowCellValue("STK").ToString, .GetFocusedRowCellValue("DM").ToString, .GetFocusedRowCellValue("LAENGE").ToString, .GetFocusedRowCellValue("RINDE_WERT").ToString, False, MengeRundungEinzel))
+                .SetFocusedRowCellValue("KUBATUR", WfpTimber.TimberCalculator.CalculateRundKubatur(.GetFocusedRowCellValue("STK").ToString, .GetFocusedRowCellValue("DM").ToString, .GetFocusedRowCellValue("LAENGE").ToString, .GetFocusedRowCellValue("RINDE_WERT").ToString, False, MengeRundungEinzel))
             ' After the wood type changes, each dependent choice (wood species, quality class,
             ' strength class) is cleared to DBNull when it is not linked and allowed for the new
             ' type. The "0" prefix turns an empty id into 0, which clears the value.
@@ -179,7 +179,7 @@ Partial Public Class F_HAB_Mantel
         Dim StklKey As String = Me.uchStkl.ValueID
         Dim StklValue As String = Me.uchStkl.Value
 
-        MidetorNGcHAB.C_hab.CalculateStkl(StklKey, StklValue, Me.uchHolzsorte.ValueID, Me.ucnDm.Text, False, Me.ucnRindeWert.Value, Me.uchRindenkennz.ValueID)
+        WfpTimber.TimberCalculator.CalculateStkl(StklKey, StklValue, Me.uchHolzsorte.ValueID, Me.ucnDm.Text, False, Me.ucnRindeWert.Value, Me.uchRindenkennz.ValueID)
 
         If StklKey <> Me.uchStkl.ValueID Then
             Me.uchStkl.ValueID = StklKey
@@ -349,7 +349,7 @@ Partial Public Class F_HAB_Mantel
         End If
         ' Bark is recalculated before volume and strength class, because both read ucnRindeWert.
         Me.cl_HabDll.CalculateRinde(Me.uchRindenkennz.ValueID, Me.ucnRindeWert.Value, Me.uchHolzart.ValueID, False, Me.ucnDm.Text, Me.HabDatum)
-        Me.ucnKubatur.Value = MidetorNGcHAB.C_hab.CalculateRundKubatur(Me.ucnStk.Value, Me.ucnDm.Text, Me.ucnLaenge.Value, Me.ucnRindeWert.Value, False, MengeRundungEinzel)
+        Me.ucnKubatur.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(Me.ucnStk.Value, Me.ucnDm.Text, Me.ucnLaenge.Value, Me.ucnRindeWert.Value, False, MengeRundungEinzel)
         CalculateStkl()
         ' Tag keeps the last validated text. It is cleared above while a split is in progress.
         Me.ucnDm.Tag = Me.ucnDm.Text

@@ -13,7 +13,7 @@ Partial Public Class F_HAB_Mengen
     ''' ReadOnly fixes this instance for the form's lifetime. It is created before the constructor
     ''' body runs.
     ''' </summary>
-    Private ReadOnly cl_HabDll As New C_hab
+    Private ReadOnly cl_HabDll As New WfpTimber.TimberCalculator
 
     ''' <summary>
     ''' InitializeComponent must run first. Until then every WithEvents field below is Nothing and

@@ -14,6 +14,7 @@ Imports ValvaLia
 Imports LanviVo
 
 Imports MidetorLocCore
+Imports C_Layout = JalviVia.C_Layout
 
 Partial Public Class F_HAB_Natural
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

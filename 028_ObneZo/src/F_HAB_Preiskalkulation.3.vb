@@ -5,9 +5,10 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.BandedGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports ObraBex
-Imports ObneZo.LanviVo
-Imports ObneZo.CalbeTra
-Imports ObneZo.DorlaVex
+Imports LanviVo
+Imports CalbeTra
+Imports DorlaVex
+Imports DorlaVex.C_Data
 
 Partial Public Class F_HAB_Preiskalkulation
 	Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -6,6 +6,7 @@ Imports Microsoft.Data.SqlClient
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraReports.UI
 Imports DevExpress.Utils
+Imports LanviVo.C_MssgBox
 
 Partial Public Class F_Imp_HAB
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

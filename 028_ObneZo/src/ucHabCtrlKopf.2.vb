@@ -10,6 +10,8 @@ Imports WfpNGcHAB
 Imports LanreTo
 Imports CalneRio
 Imports WfpNGgen
+Imports LanviVo.C_Comm
+Imports SqlClient = Microsoft.Data.SqlClient
 
 ''' <summary>
 ''' Header panel of a timber-intake record. It loads or defaults the header fields, checks them,
@@ -43,7 +45,7 @@ Public Class ucHabCtrlKopf
     Public Sub Run()
 
         C_Loc.LoadFormStrings(Me, "ucControlsHabKopf")
-        Call New C_Controls().RefreshEingabePlicht(Me.Controls, "HAB_LOS_POLTER")
+        Call C_Controls.RefreshEingabePlicht(Me.Controls, "HAB_LOS_POLTER", "")
         Call C_hab.RefreshEingabeKopfLos(Me.Controls, {Me.gcHABKopfDef}.ToList, True)
         ' Keeps the contract lock in step with the owner lock. Owner and contract fill each other
         ' in, so one must not stay editable while the other is locked.
@@ -439,7 +441,7 @@ Public Class ucHabCtrlKopf
         ' The reminder shows only when the ID changes to a non-empty value different from the last
         ' one seen. While Tag is Nothing, no reminder is shown.
         If uchWaldbesitzer.Tag IsNot Nothing AndAlso uchWaldbesitzer.ValueID <> "" AndAlso uchWaldbesitzer.Tag.ToString <> uchWaldbesitzer.ValueID Then
-            Call New C_Adr().ShowErinnerung(uchWaldbesitzer.ValueID)
+            Call C_Adr.ShowErinnerung(uchWaldbesitzer.ValueID)
         End If
         uchWaldbesitzer.Tag = uchWaldbesitzer.ValueID
 

@@ -4,6 +4,7 @@ Imports LanviVo
 Imports LanviVo.C_MssgBox
 Imports DorlaVex
 Imports MidetorSVGImageGallery
+Imports WfpSVGImageGallery
 
 Public Class ucHabDokument
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -361,7 +361,7 @@ Partial Public Class ucHabHDS
             ' It only runs for capture types flagged for single-stem calculation.
             Call cl_HabDll.CalculateRinde(uchRindenkennz.ValueID, ucnRindeWert.Value, uchHolzart.ValueID, tsRindeProzent.IsOn, ucnDm.Value, clItemHDS.HabDatum)
             ' A fixed piece always counts as one stem, whatever the piece count holds.
-            ucnMenge.Value = MidetorNGcHAB.C_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+            ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
             ucnMenge_ValueChanged()
 
         End If

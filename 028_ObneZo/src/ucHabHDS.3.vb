@@ -4,6 +4,7 @@ Imports JalviVia
 Imports ObraBex
 Imports DorlaVex
 Imports LanreTo
+Imports C_Layout = JalviVia.C_Layout
 
 Partial Public Class ucHabHDS
     Inherits DevExpress.XtraEditors.XtraUserControl

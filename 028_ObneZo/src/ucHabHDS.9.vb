@@ -293,7 +293,7 @@ Partial Public Class ucHabHDS
 				' Bark is recalculated first because the volume below uses ucnRindeWert and the
 				' percent switch.
 				cl_HabDll.CalculateRinde(uchRindenkennz.ValueID, ucnRindeWert.Value, uchHolzart.ValueID, tsRindeProzent.IsOn, ucnDm.Value, clItemHDS.HabDatum)
-				ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+				ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 				ucnMenge_ValueChanged()
 			End If
 			CalculateStkl()
@@ -428,7 +428,7 @@ Partial Public Class ucHabHDS
 			' In single-stem calculation mode the quantity is derived from stems, diameter, length
 			' and bark. A class equal to IdKlstFstuck always counts as one piece, whatever ucnStk
 			' holds.
-			ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+			ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 			' The follow-up steps for the new quantity (diameter, volume, dt quantity) are called
 			' explicitly here.
 			ucnMenge_ValueChanged()
@@ -445,7 +445,7 @@ Partial Public Class ucHabHDS
 
 	Private Sub ucnRindeWert_ValueChanged() Handles ucnRindeWert.ValueChanged
 		If clItemHDS.Erfassungsart_EINZELSTAMM_CALC Then
-			ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+			ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 			ucnMenge_ValueChanged()
 		End If
 		CalculateStkl()
@@ -453,7 +453,7 @@ Partial Public Class ucHabHDS
 
 	Private Sub ucnLaenge_ValueChanged() Handles ucnLaenge.ValueChanged
 		If clItemHDS.Erfassungsart_EINZELSTAMM_CALC Then
-			ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+			ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 			ucnMenge_ValueChanged()
 		Else
 			CalculateDM()
@@ -492,7 +492,7 @@ Partial Public Class ucHabHDS
 			' A new wood type can change the bark deduction, so bark is recalculated before the
 			' volume.
 			cl_HabDll.CalculateRinde(uchRindenkennz.ValueID, ucnRindeWert.Value, uchHolzart.ValueID, tsRindeProzent.IsOn, ucnDm.Value, clItemHDS.HabDatum)
-			ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+			ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 			ucnMenge_ValueChanged()
 		End If
 		If uchHolzart.ValueID <> "" Then
@@ -534,7 +534,7 @@ Partial Public Class ucHabHDS
 		tsRindeProzent.IsOn = bPercent
 		If clItemHDS.Erfassungsart_EINZELSTAMM_CALC Then
 			cl_HabDll.CalculateRinde(uchRindenkennz.ValueID, ucnRindeWert.Value, uchHolzart.ValueID, tsRindeProzent.IsOn, ucnDm.Value, clItemHDS.HabDatum)
-			ucnMenge.Value = c_hab.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
+			ucnMenge.Value = WfpTimber.TimberCalculator.CalculateRundKubatur(IIf(uchKlst.ValueID = clItemHDS.IdKlstFstuck, 1, ucnStk.Value), ucnDm.Value, ucnLaenge.Value, ucnRindeWert.Value, tsRindeProzent.IsOn, clItemHDS.MengeRundungEinzel)
 			ucnMenge_ValueChanged()
 		End If
 		CalculateStkl()

@@ -658,7 +658,7 @@ Public Class ucHabKopf
 
         s = C_Data.Table("cust_wfp_HAB_UPD", {C_Data.ParBindInt32("pID_HAB_KOPF", IdHabKopf), C_Data.ParBindInt32("pID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("pID_ACL", C_SharedData.ID_ACL), C_Data.ParBindNVarCh("pHabTable", 12, "HAB_KOPF"), C_Data.ParBindInt32("pID_HabTable", IdHabKopf)})
         If s.Rows(0).Item(0).ToString.Trim <> "" Then
-            ucMssgBox(s.Rows(0).Item(0).ToString, , , )
+            C_MssgBox.ucMssgBox(s.Rows(0).Item(0).ToString, , , )
         End If
 
         If Not runCustProc("HAB_KOPF", "SPEICHERN", IdHabKopf) Then Return 0
@@ -667,7 +667,7 @@ Public Class ucHabKopf
         'Daten in der MAske aktualisieren
         RefreshData(IdHabKopf)
 
-        ExecuteCustomAddon(Me, IdHabKopf, HabTab, "SAVE", Nothing)
+        c_hab.ExecuteCustomAddon(Me, IdHabKopf, HabTab, "SAVE", Nothing)
 
         Return IdHabKopf
     End Function
@@ -675,7 +675,7 @@ Public Class ucHabKopf
     '  Bearbeitunsmodus: sparen / abbrechen
     Public Function ActionEdit(ByVal isNew As Boolean) As Boolean Implements IHabTabControls.ActionEdit
         If Not isNew Then
-            ExecuteCustomAddon(Me, IdHabKopf, HabTab, "EDIT", Nothing)
+            c_hab.ExecuteCustomAddon(Me, IdHabKopf, HabTab, "EDIT", Nothing)
         End If
         EnableButtons(False)
         Return True

@@ -5,6 +5,12 @@ Imports WfpNGgen
 Imports WfpLocCore
 Imports LanreTo
 Imports CalneRio
+Imports ObneZo.c_hab
+Imports LanviVo.C_Comm
+Imports JalviVia.C_Layout
+Imports LanviVo.C_Layout
+Imports LanviVo.C_MssgBox
+Imports LanviVo.C_Position
 
 Public Class ucHabLos
     Inherits DevExpress.XtraEditors.XtraUserControl

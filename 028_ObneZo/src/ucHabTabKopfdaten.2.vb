@@ -379,6 +379,11 @@ Partial Public Class ucHabTabKopfdaten
         End If
     End Sub
 
+    ' After a custom add-on ran, the data is reloaded as the refresh button does: the add-on may have changed it.
+    Private Sub aby(ByVal AddonID As Integer)
+        RefreshData(IdHabKopf)
+    End Sub
+
     Private Sub bbiAktualisieren_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAktualisieren.ItemClick
         RefreshData(IdHabKopf)
     End Sub

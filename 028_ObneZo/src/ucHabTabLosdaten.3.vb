@@ -10,6 +10,7 @@ Imports MidetorAI
 Imports DevExpress.AIIntegration.WinForms.Chat
 Imports CalneRio
 Imports DevExpress.XtraBars
+Imports DorlaVex.C_Data
 
 Partial Public Class ucHabTabLosdaten
     Inherits DevExpress.XtraEditors.XtraUserControl

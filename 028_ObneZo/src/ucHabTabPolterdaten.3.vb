@@ -12,6 +12,8 @@ Imports DorlaVex
 Imports WfpLocCore
 Imports CalneRio
 Imports ObneZo.ucHabTabTreeList
+Imports DorlaVex.C_Data
+Imports ObneZo.c_hab
 
 Partial Public Class ucHabTabPolterdaten
     Inherits DevExpress.XtraEditors.XtraUserControl

@@ -132,6 +132,11 @@ Partial Public Class ucHabTabPolterdaten
         End If
     End Sub
 
+    ' After a custom add-on ran, the data is reloaded as the refresh button does: the add-on may have changed it.
+    Private Sub acf(ByVal AddonID As Integer)
+        RefreshData(-1)
+    End Sub
+
     Private Sub bbiAktualisieren_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAktualisieren.ItemClick
         RefreshData(-1)
     End Sub

@@ -7,7 +7,7 @@ using DevExpress.Utils.Svg;
 
 namespace DevExpress.Utils
 {
-    public class SvgImageCollection : Component, ISupportInitialize
+    public class SvgImageCollection : ImageCollection<SvgImage, SvgImageInfo>, ISupportInitialize
     {
         readonly List<string> keys = new List<string>();
         readonly List<SvgImage> images = new List<SvgImage>();
@@ -29,7 +29,7 @@ namespace DevExpress.Utils
         public void Add(string key, SvgImage image) { keys.Add(key); images.Add(image); }
         /// <summary>An image of the vendor's image gallery ("image://svgimages/..."), which is not had here: it stays blank.</summary>
         public void Add(string key, string galleryUri) { Add(key, new SvgImage()); }
-        public void Add(string key, string resourceName, string assemblyName)
+        public override void Add(string key, string resourceName, string assemblyName)
         {
             SvgImage image = null;
             try

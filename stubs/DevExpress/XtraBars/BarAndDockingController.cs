@@ -19,5 +19,7 @@ namespace DevExpress.XtraBars
         public DockingProperties PropertiesDocking { get; } = new DockingProperties();
         public void BeginInit() { }
         public void EndInit() { }
+        /// <summary>The skin of the bars (kept, not drawn).</summary>
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

@@ -18,5 +18,8 @@ namespace DevExpress.XtraBars
             get { return editValue; }
             set { if (Equals(value, editValue)) return; editValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); }
         }
+        /// <summary>Layout settings of the item's caption and editor (kept, not drawn).</summary>
+        public DevExpress.Utils.HorzAlignment CaptionAlignment { get; set; }
+        public int EditHeight { get; set; }
     }
 }

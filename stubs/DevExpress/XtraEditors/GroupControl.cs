@@ -36,5 +36,7 @@ namespace DevExpress.XtraEditors
         }
         public void BeginInit() { }
         public void EndInit() { }
+        /// <summary>HTML tags in the caption are drawing, which the stand-in leaves out; the setting is kept.</summary>
+        public bool AllowHtmlText { get; set; }
     }
 }

@@ -24,5 +24,7 @@ namespace DevExpress.XtraEditors
             Text = Checked ? Properties.OnText : Properties.OffText;
             Toggled?.Invoke(this, EventArgs.Empty);
         }
+        /// <summary>The tooltip text (kept; the stand-in shows no tooltip of its own).</summary>
+        public string ToolTip { get; set; } = "";
     }
 }

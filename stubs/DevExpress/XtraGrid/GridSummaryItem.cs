@@ -14,5 +14,6 @@ namespace DevExpress.XtraGrid
         public SummaryItemType SummaryType { get; set; }
         public string DisplayFormat { get; set; }
         public SummaryMode Mode { get; set; }
+        public object Tag { get; set; }
     }
 }

@@ -52,5 +52,22 @@ namespace DevExpress.XtraLayout
         }
         public void BeginInit() { }
         public void EndInit() { PerformLayout(); }
+        /// <summary>The item of the layout that holds the control (Nothing when none does).</summary>
+        public LayoutControlItem GetItemByControl(Control control)
+        {
+            return root == null ? null : Find(root, control);
+        }
+        private static LayoutControlItem Find(LayoutControlGroup group, Control control)
+        {
+            foreach (BaseLayoutItem item in group.Items)
+            {
+                LayoutControlItem ci = item as LayoutControlItem;
+                if (ci != null && ci.Control == control) return ci;
+                LayoutControlGroup g = item as LayoutControlGroup;
+                LayoutControlItem found = g == null ? null : Find(g, control);
+                if (found != null) return found;
+            }
+            return null;
+        }
     }
 }

@@ -1,5 +1,6 @@
 // Stand-in for the DevExpress library: DevExpress.XtraLayout.LayoutControlItem.
 using System.Windows.Forms;
+using DevExpress.XtraLayout.Utils;
 
 namespace DevExpress.XtraLayout
 {
@@ -7,5 +8,12 @@ namespace DevExpress.XtraLayout
     public class LayoutControlItem : BaseLayoutItem
     {
         public Control Control { get; set; }
+        LayoutVisibility visibility = LayoutVisibility.Always;
+        /// <summary>Never and OnlyInCustomization hide the item's control at run time.</summary>
+        public LayoutVisibility Visibility
+        {
+            get { return visibility; }
+            set { visibility = value; if (Control != null) Control.Visible = value == LayoutVisibility.Always || value == LayoutVisibility.OnlyInRuntime; }
+        }
     }
 }

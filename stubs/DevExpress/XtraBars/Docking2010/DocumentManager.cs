@@ -22,9 +22,10 @@ namespace DevExpress.XtraBars.Docking2010
             set
             {
                 container = value;
-                if (container is Form form) form.Shown += (s, e) => View?.Build(container);
-                else if (container != null) container.HandleCreated += (s, e) => View?.Build(container);
+                if (container is Form form) form.Shown += (s, e) => BuildView(container);
+                else if (container != null) container.HandleCreated += (s, e) => BuildView(container);
             }
         }
+        void BuildView(System.Windows.Forms.Control container) { if (View == null) return; View.Manager = this; View.Build(container); }
     }
 }

@@ -9,6 +9,7 @@ namespace DevExpress.XtraEditors.Controls
     public enum StringId
     {
         XtraMessageBoxOkButtonText, XtraMessageBoxCancelButtonText, XtraMessageBoxYesButtonText, XtraMessageBoxNoButtonText, LookUpColumnDefaultName,
-        CutMenuCaption, PasteMenuCaption, CopyMenuCaption, SetImageMenuCaption
+        CutMenuCaption, PasteMenuCaption, CopyMenuCaption, SetImageMenuCaption,
+        PictureEditMenuCut, PictureEditMenuCopy, PictureEditMenuPaste, PictureEditMenuDelete, PictureEditMenuLoad, PictureEditMenuSave, PictureEditMenuClear, PictureEditMenuZoom
     }
 }

@@ -81,7 +81,9 @@ namespace DevExpress.XtraGrid.Columns
 
         public GridColumnSummaryItemCollection Summary { get; } = new GridColumnSummaryItemCollection();
         /// <summary>The column's first summary item, made when there is none.</summary>
-        public GridColumnSummaryItem SummaryItem { get { if (Summary.Count == 0) Summary.Add(new GridColumnSummaryItem { FieldName = FieldName }); return Summary[0] as GridColumnSummaryItem ?? new GridColumnSummaryItem(); } }
+        public GridColumnSummaryItem SummaryItem { get { if (Summary.Count == 0) Summary.Add(new GridColumnSummaryItem { FieldName = FieldName }); var item = Summary[0] as GridColumnSummaryItem ?? new GridColumnSummaryItem(); item.Column = this; return item; } }
+        /// <summary>True when the column's cells can't be edited.</summary>
+        public bool ReadOnly { get { return OptionsColumn.ReadOnly || !OptionsColumn.AllowEdit; } }
         public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
         public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
         public FormatInfo DisplayFormat { get; } = new FormatInfo();

@@ -15,5 +15,7 @@ namespace DevExpress.XtraGrid.Columns
         public bool ShowCaption { get; set; } = true;
         /// <summary>Whether a best fit leaves the column's width; kept.</summary>
         public bool FixedWidth { get; set; }
+        /// <summary>Whether the user may resize the column; kept.</summary>
+        public bool AllowSize { get; set; } = true;
     }
 }

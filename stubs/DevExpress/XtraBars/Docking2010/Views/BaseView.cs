@@ -8,5 +8,7 @@ namespace DevExpress.XtraBars.Docking2010.Views
         public BaseView(System.ComponentModel.IContainer container) { container?.Add(this); }
         public BaseViewController Controller { get; } = new BaseViewController();
         internal virtual void Build(System.Windows.Forms.Control container) { }
+        /// <summary>The document manager that shows the view.</summary>
+        public DocumentManager Manager { get; internal set; }
     }
 }

@@ -9,5 +9,11 @@ namespace DevExpress.XtraBars.Docking2010.Views
             if (document is Widget.Document doc) doc.IsFloating = true;
             return true;
         }
+        /// <summary>Docks a floating widget document back into the view.</summary>
+        public bool Dock(BaseDocument document)
+        {
+            if (document is Widget.Document doc) doc.IsFloating = false;
+            return true;
+        }
     }
 }

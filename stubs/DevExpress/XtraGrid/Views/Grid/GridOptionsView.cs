@@ -23,5 +23,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowViewCaption { get; set; }
         public bool ShowColumnHeaders { get; set; } = true;
         public bool ShowIndicator { get; set; } = true;
+        /// <summary>Merging of equal neighbouring cells is drawing, which the stand-in leaves out; the setting is kept.</summary>
+        public bool AllowCellMerge { get; set; }
     }
 }

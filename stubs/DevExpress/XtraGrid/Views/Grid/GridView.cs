@@ -169,6 +169,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void ExpandAllGroups() { }
         public void SelectAll() { for (int i = 0; i < RowCount; i++) SelectRow(i); }
         public object GetFocusedValue() { return FocusedColumn == null ? null : GetFocusedRowCellValue(FocusedColumn); }
+        public object FocusedValue { get { return GetFocusedValue(); } }
         public bool IsVisible { get { return GridControl != null && GridControl.Visible; } }
         public bool IsSizingState { get { return false; } }
         public ScrollVisibility VertScrollVisibility { get; set; }

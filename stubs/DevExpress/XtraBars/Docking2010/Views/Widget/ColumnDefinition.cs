@@ -6,7 +6,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
     /// <summary>One track of a widget view's table layout.</summary>
     public class ColumnDefinition : ISupportInitialize
     {
-        public int Length { get; set; }
+        public Length Length { get; } = new Length();
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -7,5 +7,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
     public class WidgetContainer : Panel
     {
         public Document Document { get; set; }
+        /// <summary>The document manager whose view placed the container.</summary>
+        public DocumentManager Manager { get; set; }
     }
 }

@@ -17,6 +17,8 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public List<RowDefinition> Rows { get; } = new List<RowDefinition>();
         public List<BaseDocument> Documents { get; } = new List<BaseDocument>();
         public LayoutMode LayoutMode { get; set; }
+        /// <summary>The defaults of the view's documents; kept, the stand-in draws no document buttons.</summary>
+        public DocumentProperties DocumentProperties { get; } = new DocumentProperties();
         /// <summary>Animations and the loading indicator are not drawn by the stand-in; the settings are kept.</summary>
         public DevExpress.Utils.DefaultBoolean AllowDocumentStateChangeAnimation { get; set; }
         public DevExpress.Utils.DefaultBoolean AllowDragDropWobbleAnimation { get; set; }
@@ -58,7 +60,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
                 QueryControl?.Invoke(this, e);
                 if (e.Control == null) continue;
                 var doc = d as Document;
-                var host = new WidgetContainer { Document = doc, Dock = DockStyle.Fill };
+                var host = new WidgetContainer { Document = doc, Manager = Manager, Dock = DockStyle.Fill };
                 e.Control.Dock = DockStyle.Fill;
                 host.Controls.Add(e.Control);
                 d.Control = e.Control;
