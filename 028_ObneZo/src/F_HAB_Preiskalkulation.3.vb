@@ -293,7 +293,7 @@ Partial Public Class F_HAB_Preiskalkulation
 		End If
 
 		' Grid layouts are saved on every close that is not cancelled.
-		C_Position.SaveFormDX(Me, gcLosdaten, gcHabdaten, gcEdit)
+		C_Position.SaveFormDX(Me, {gcLosdaten, gcHabdaten, gcEdit})
 		c_mdi.MDIFormClose(Handle, False, IdHabKopf)
 	End Sub
 

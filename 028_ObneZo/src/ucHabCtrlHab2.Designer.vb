@@ -134,7 +134,7 @@ Partial Class ucHabCtrlHab2
         Me.ucnDm.Name = "ucnDm"
         Me.ucnDm.TabIndex = 5
         Me.ucnDm.ValueCaption = "DM$"
-        Me.ucnDm.ValueEditorSize = ObraBex.MidetorEditorSize.Default
+        Me.ucnDm.ValueEditorSize = ObraBex.MidetorEditorSize.Normal
         Me.ucnDm.ValueMaxLenght = 0
         '
         'tsUFakt

@@ -107,7 +107,7 @@ Partial Class ucHabCtrlLos1
         Me.uchVertragLos.TabIndex = 3
         Me.uchVertragLos.ValueCaption = "Vertrag$"
         Me.uchVertragLos.ValueDataTableSQL = Nothing
-        Me.uchVertragLos.ValueEditorSize = ObraBex.MidetorEditorSize.pesLarge
+        Me.uchVertragLos.ValueEditorSize = ObraBex.MidetorEditorSize.Large
         '
         'uchWaldbesitzerLos
         '

@@ -262,7 +262,7 @@ Partial Public Class ucHabHDS
         ' not fit below this bound is not applied.
         Dim korrekturZehntel As Double = StrDup(intZehntel, "9") + 1
 
-        Dim StarCount As Integer = InStr(1, ucnDm.Value, alteRundoptionStelle)
+        Dim StarCount As Integer = Microsoft.VisualBasic.InStr(1, ucnDm.Value, alteRundoptionStelle)
         Dim trennzeichen_gefunden As Boolean
 
         If StarCount > 0 Then
@@ -401,7 +401,7 @@ Partial Public Class ucHabHDS
                     If ganz_Dec_trennzeichen = 0 Then
                         left_text_trennzeichen = ucnDm.Value
                     Else
-                        left_text_trennzeichen = Left(ucnDm.Value, ganz_Dec_trennzeichen)
+                        left_text_trennzeichen = Microsoft.VisualBasic.Left(ucnDm.Value, ganz_Dec_trennzeichen)
 
                     End If
                     ' At most 10 characters are allowed before the separator, counting the

@@ -532,7 +532,7 @@ Partial Public Class ucHabHDS
     End Function
 
     Private Function ExecuteCustomAddon(ByVal pAction As String)
-        Dim formParams = FillParamters(FormTyp:="HAB", key:=IdHabKopf)
+        Dim formParams = FillParamters(_pTag:="HAB", _pIdsKopf:=IdHabKopf)
         Return New C_FormAction(Me).ExecuteCustomAddOn("F_HAB", pAction, formParams)
     End Function
 

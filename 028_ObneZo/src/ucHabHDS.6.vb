@@ -4,6 +4,7 @@ Imports LanreTo
 Imports DorlaVex
 Imports LanviVo
 Imports DevExpress.XtraEditors
+Imports IWfpControls = ObraBex.IMidetorControls
 
 Partial Public Class ucHabHDS
     Inherits DevExpress.XtraEditors.XtraUserControl

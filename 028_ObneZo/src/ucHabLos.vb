@@ -751,7 +751,7 @@ Public Class ucHabLos
         Dim sFilter As String = "VERTRAG_KOPF.DATUM_ABGESCHLOSSEN Is NULL And VERTRAG_KOPF.DATUM_FREIGABE Is Not NULL And T_KAT_ADRESS.TYP = 'WALDB'" & ACL("VERTRAG_KOPF", AclID) &
                                     If(Me.uchWaldbesitzerLos.ValueID = "", "", " AND VERTRAG_KOPF.ID_ADR_KU = " & IdValue(Me.uchWaldbesitzerLos.ValueID))
         Dim F_Vertrag_Auswahl As New F_Vertrag_Auswahl
-        If F_Vertrag_Auswahl.Run(valueID, GetFrom("VERTRAG", C_GenOld.Feld.Top_1, GetFrom("VERTRAG", C_GenOld.Feld.Distinct, "")), sFilter, "'WALDB'") Then
+        If F_Vertrag_Auswahl.Run(valueID, C_GenOld.GetFrom("VERTRAG", 25, C_GenOld.GetFrom("VERTRAG", 22, "")), sFilter, "'WALDB'") Then
             ' After a pick, the number is read back by the returned ID, and Rows(0) expects that
             ' ID to exist.
             Dim TableRef As DataTable = C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & IdValue(valueID))

@@ -493,9 +493,9 @@ Partial Class ucHabPolter
         Me.uctGeoSridLat.TabIndex = 31
         Me.uctGeoSridLat.TabStop = False
         Me.uctGeoSridLat.ValueCaption = ""
-        Me.uctGeoSridLat.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Top
+        Me.uctGeoSridLat.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Top
         Me.uctGeoSridLat.ValueCustomWidth = 80
-        Me.uctGeoSridLat.ValueEditorSize = ObraBex.WfpEditorSize.S
+        Me.uctGeoSridLat.ValueEditorSize = ObraBex.MidetorEditorSize.Small
         Me.uctGeoSridLat.ValueLock = True
         Me.uctGeoSridLat.ValueMaxLenght = 0
         '
@@ -507,9 +507,9 @@ Partial Class ucHabPolter
         Me.uctGeoSridLong.TabIndex = 27
         Me.uctGeoSridLong.TabStop = False
         Me.uctGeoSridLong.ValueCaption = ""
-        Me.uctGeoSridLong.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Top
+        Me.uctGeoSridLong.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Top
         Me.uctGeoSridLong.ValueCustomWidth = 80
-        Me.uctGeoSridLong.ValueEditorSize = ObraBex.WfpEditorSize.S
+        Me.uctGeoSridLong.ValueEditorSize = ObraBex.MidetorEditorSize.Small
         Me.uctGeoSridLong.ValueLock = True
         Me.uctGeoSridLong.ValueMaxLenght = 0
         '
@@ -567,9 +567,9 @@ Partial Class ucHabPolter
         Me.uctGeoLat.TabIndex = 24
         Me.uctGeoLat.TabStop = False
         Me.uctGeoLat.ValueCaption = ""
-        Me.uctGeoLat.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Top
+        Me.uctGeoLat.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Top
         Me.uctGeoLat.ValueCustomWidth = 85
-        Me.uctGeoLat.ValueEditorSize = ObraBex.WfpEditorSize.S
+        Me.uctGeoLat.ValueEditorSize = ObraBex.MidetorEditorSize.Small
         Me.uctGeoLat.ValueLock = True
         Me.uctGeoLat.ValueMaxLenght = 2147483647
         '
@@ -581,9 +581,9 @@ Partial Class ucHabPolter
         Me.uctGeoLong.TabIndex = 26
         Me.uctGeoLong.TabStop = False
         Me.uctGeoLong.ValueCaption = ""
-        Me.uctGeoLong.ValueCaptionPosition = ObraBex.WfpCaptionPosition.Top
+        Me.uctGeoLong.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.Top
         Me.uctGeoLong.ValueCustomWidth = 85
-        Me.uctGeoLong.ValueEditorSize = ObraBex.WfpEditorSize.S
+        Me.uctGeoLong.ValueEditorSize = ObraBex.MidetorEditorSize.Small
         Me.uctGeoLong.ValueLock = True
         Me.uctGeoLong.ValueMaxLenght = 0
         '
@@ -594,7 +594,7 @@ Partial Class ucHabPolter
         Me.uctGeoPositionLong.Name = "uctGeoPositionLong"
         Me.uctGeoPositionLong.TabIndex = 9
         Me.uctGeoPositionLong.ValueCaption = "Geo-Longit(WGS-84)$"
-        Me.uctGeoPositionLong.ValueEditorSize = ObraBex.WfpEditorSize.L
+        Me.uctGeoPositionLong.ValueEditorSize = ObraBex.MidetorEditorSize.Large
         Me.uctGeoPositionLong.ValueMaxLenght = 2147483647
         '
         'uctGeoPositionLat
@@ -604,7 +604,7 @@ Partial Class ucHabPolter
         Me.uctGeoPositionLat.Name = "uctGeoPositionLat"
         Me.uctGeoPositionLat.TabIndex = 8
         Me.uctGeoPositionLat.ValueCaption = "Geo-Latit(WGS-84)$"
-        Me.uctGeoPositionLat.ValueEditorSize = ObraBex.WfpEditorSize.L
+        Me.uctGeoPositionLat.ValueEditorSize = ObraBex.MidetorEditorSize.Large
         Me.uctGeoPositionLat.ValueMaxLenght = 2147483647
         '
         'uctNummerPol

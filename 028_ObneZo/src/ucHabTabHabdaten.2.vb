@@ -149,7 +149,7 @@ Partial Public Class ucHabTabHabdaten
 		End If
 		dTbl = Nothing
 		ModifyReportsList()
-		InitModelle_Spalten(bsiModel_SpaltenHabdaten)
+		InitModelle_Spalten(bsiModel_SpaltenHabdaten, -1, 0)
 		ucEudrDataEK.Init(0, "HAB")
 
 		ucDocHDS.SetFrmParamaters = C_HabFormParameter.FillParamters(IdHabKopf, IsReadOnly, IdItem, "HAB")
@@ -162,7 +162,7 @@ Partial Public Class ucHabTabHabdaten
 		SetDefaultColumn()
 
 		' Saved layouts are applied after the default columns, so a stored layout overrides them.
-		Call C_Position.LoadUctDX(Me, gcHabdaten, ucEudrDataEK.Grid, gcHabZertEK, gcHabZertVK)
+		Call C_Position.LoadUctDX(Me, {gcHabdaten, ucEudrDataEK.Grid, gcHabZertEK, gcHabZertVK})
 		Dim bValue As Boolean
 
 		For i = 0 To gvHabdaten.Columns.Count - 1
@@ -187,7 +187,7 @@ Partial Public Class ucHabTabHabdaten
 		Next
 
 		If KstuckOhneFstuck() Then
-			Meldung("IN-HE-06", ucMssgBoxTyp.Warnung)
+			C_MssgBox.Meldung("IN-HE-06", ucMssgBoxTyp.Warnung)
 		End If
 		' From here on the control counts as loaded.
 		isLoad = False

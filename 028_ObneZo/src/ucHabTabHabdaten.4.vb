@@ -3,6 +3,7 @@ Imports LanviVo
 Imports JalviVia
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class ucHabTabHabdaten
     Inherits DevExpress.XtraEditors.XtraUserControl

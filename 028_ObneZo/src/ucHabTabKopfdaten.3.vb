@@ -11,6 +11,7 @@ Imports MidetorLocCore
 Imports LanreTo
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class ucHabTabKopfdaten
     Inherits XtraUserControl

@@ -69,7 +69,7 @@ Partial Public Class ucHabTabLosdaten
         Call RefreshData(frmParameter.ID_Item)
         Call EnableButtons(True)
         Call SetDefaultColumn()
-        Call C_Position.LoadUctDX(Me, gcLosdaten)
+        Call C_Position.LoadUctDX(Me, {gcLosdaten})
         Dim bolVisible As Boolean
         For k = 0 To gvLosdaten.Columns.Count - 1
             ' Visibility is taken before ColumnCaptionLos runs, so a column hidden by the loaded
@@ -275,7 +275,7 @@ Err_:
         '*****
         Call ucDocLos.Closing()
         ' The grid position is saved on close. An error returns False after the message.
-        Call C_Position.SaveUctDX(Me, gcLosdaten)
+        Call C_Position.SaveUctDX(Me, {gcLosdaten})
         bolReturn = True
 
 Exit_:

@@ -8,6 +8,7 @@ Imports LanviVo
 Imports JalviVia
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class ucHabTabLosdaten
     Inherits XtraUserControl

@@ -25,7 +25,7 @@ Partial Public Class ucHabTabPolterdaten
         Dim pTbl As DataTable
 
         C_Loc.LoadFormStrings(Me, "ucHabTabPolterdaten", True)
-        colString = C_Loc.LoadColString(, "567,2039,4664,214,1419,581")
+        colString = C_Loc.LoadColString(1, "567,2039,4664,214,1419,581")
 
         objMap = New ucMapPolter
         objGrid = New ucGridPolter
