@@ -34,7 +34,7 @@ Partial Public Class ucHabTabLosdaten
         c_FrmAction.InitCustomActionMenu()
         ' The lambda is evaluated when the action runs, so it passes the lot and intake head IDs
         ' current at that time.
-        c_FrmAction.CustomRibbonAction("HAB_TAB_LOS", Function() IdItem & "|" & _Id_HabKopf)
+        c_FrmAction.CustomRibbonAction("HAB_TAB_LOS", AddressOf CustomActionIds)
         AddHandler c_FrmAction.ActionAfterAddonExecuted, AddressOf acc
 
         beiFontZoom.Visibility = BarItemVisibility.Never
@@ -110,6 +110,11 @@ Partial Public Class ucHabTabLosdaten
         Exit Sub
 Err_:
     End Sub
+
+    ' The ids the custom action gets (a method, not a lambda: Run's On Error forbids a lambda that reads Me).
+    Private Function CustomActionIds() As String
+        Return IdItem & "|" & _Id_HabKopf
+    End Function
 
     Private Sub SetDefaultColumn()
         Dim lColumn As New List(Of String) From {
