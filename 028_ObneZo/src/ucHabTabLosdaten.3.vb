@@ -10,6 +10,7 @@ Imports MidetorAI
 Imports DevExpress.AIIntegration.WinForms.Chat
 Imports CalneRio
 Imports DevExpress.XtraBars
+Imports DorlaVex.C_Data
 
 Partial Public Class ucHabTabLosdaten
     Inherits DevExpress.XtraEditors.XtraUserControl
@@ -33,7 +34,7 @@ Partial Public Class ucHabTabLosdaten
         c_FrmAction.InitCustomActionMenu()
         ' The lambda is evaluated when the action runs, so it passes the lot and intake head IDs
         ' current at that time.
-        c_FrmAction.CustomRibbonAction("HAB_TAB_LOS", Function() IdItem & "|" & _Id_HabKopf)
+        c_FrmAction.CustomRibbonAction("HAB_TAB_LOS", AddressOf CustomActionIds)
         AddHandler c_FrmAction.ActionAfterAddonExecuted, AddressOf acc
 
         beiFontZoom.Visibility = BarItemVisibility.Never
@@ -68,7 +69,7 @@ Partial Public Class ucHabTabLosdaten
         Call RefreshData(frmParameter.ID_Item)
         Call EnableButtons(True)
         Call SetDefaultColumn()
-        Call C_Position.LoadUctDX(Me, gcLosdaten)
+        Call C_Position.LoadUctDX(Me, {gcLosdaten})
         Dim bolVisible As Boolean
         For k = 0 To gvLosdaten.Columns.Count - 1
             ' Visibility is taken before ColumnCaptionLos runs, so a column hidden by the loaded
@@ -109,6 +110,11 @@ Partial Public Class ucHabTabLosdaten
         Exit Sub
 Err_:
     End Sub
+
+    ' The ids the custom action gets (a method, not a lambda: Run's On Error forbids a lambda that reads Me).
+    Private Function CustomActionIds() As String
+        Return IdItem & "|" & _Id_HabKopf
+    End Function
 
     Private Sub SetDefaultColumn()
         Dim lColumn As New List(Of String) From {
@@ -274,7 +280,7 @@ Err_:
         '*****
         Call ucDocLos.Closing()
         ' The grid position is saved on close. An error returns False after the message.
-        Call C_Position.SaveUctDX(Me, gcLosdaten)
+        Call C_Position.SaveUctDX(Me, {gcLosdaten})
         bolReturn = True
 
 Exit_:

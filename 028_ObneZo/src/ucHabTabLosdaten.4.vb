@@ -8,6 +8,7 @@ Imports LanviVo
 Imports JalviVia
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class ucHabTabLosdaten
     Inherits XtraUserControl
@@ -165,6 +166,11 @@ Partial Public Class ucHabTabLosdaten
         Else
             ParentForm?.Close()
         End If
+    End Sub
+
+    ' After a custom add-on ran, the data is reloaded as the refresh button does: the add-on may have changed it.
+    Private Sub acc(ByVal AddonID As Integer)
+        RefreshData(-1)
     End Sub
 
     Private Sub bbiAktualisieren_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAktualisieren.ItemClick

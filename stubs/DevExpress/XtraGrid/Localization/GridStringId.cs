@@ -13,5 +13,6 @@ namespace DevExpress.XtraGrid.Localization
         MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns, MenuColumnFormatCondition, FindPanelClearButtonToolTip_SearchClear,
         MenuColumnClearFilter, MenuColumnSortGroup, PopupFilterClear, PopupFilterCustom, PopupFilterEmpty, PopupFilterNonEmpty,
         MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting, MenuColumnFilter
+        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting, MenuColumnBestFitColumn
     }
 }
