@@ -17,6 +17,5 @@ namespace DevExpress.XtraGrid.Columns
         /// <summary>Whether a best fit leaves the column's width; kept.</summary>
         public bool FixedWidth { get; set; }
         /// <summary>Whether the user may resize the column; kept.</summary>
-        public bool AllowSize { get; set; } = true;
     }
 }

@@ -12,7 +12,7 @@ namespace DevExpress.XtraGrid.Localization
         MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn,
         MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns, MenuColumnFormatCondition, FindPanelClearButtonToolTip_SearchClear,
         MenuColumnClearFilter, MenuColumnSortGroup, PopupFilterClear, PopupFilterCustom, PopupFilterEmpty, PopupFilterNonEmpty,
-        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting, MenuColumnFilter
-        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting, MenuColumnBestFitColumn
+        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting, MenuColumnFilter,
+        MenuColumnBestFitColumn
     }
 }

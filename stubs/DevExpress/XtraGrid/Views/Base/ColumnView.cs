@@ -116,7 +116,6 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Deletes the selected rows, last first, so the handles of the others stay valid.</summary>
         public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the index of the row in the DataSource's list.</summary>
-        public int GetDataSourceRowIndex(int rowHandle) { return rowHandle; }
         readonly System.Collections.Generic.Dictionary<GridColumn, string> columnErrors = new System.Collections.Generic.Dictionary<GridColumn, string>();
         public void SetColumnError(GridColumn column, string errorText) { if (column == null) return; if (string.IsNullOrEmpty(errorText)) columnErrors.Remove(column); else columnErrors[column] = errorText; }
         public string GetColumnError(GridColumn column) { return column != null && columnErrors.TryGetValue(column, out var e) ? e : ""; }
