@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Microsoft.Data.SqlClient
 Imports DevExpress.XtraEditors
 
-Public Class C_Data
+Partial Public Class C_Data
     Private Shared _SQLIsolationLevel As String
     Private Shared _cmdTimeOut As Integer = 30
     Private Shared _strConnectionString As String = ""

@@ -165,6 +165,14 @@ Public Class C_Position
         Return lm.LoadUctDX(MeUct, Name, New GridControl() {})
     End Function
 
+    ' Callers that pass one GridControl instead of a list.
+    Public Shared Function LoadUctDX(ByVal MeUct As XtraUserControl, ByVal gc As GridControl) As Boolean
+        Return LoadUctDX(MeUct, MeUct.Name, {gc})
+    End Function
+    Public Shared Sub SaveUctDX(ByVal MeUct As XtraUserControl, ByVal gc As GridControl)
+        SaveUctDX(MeUct, MeUct.Name, {gc})
+    End Sub
+
     ''' <summary>
     ''' Loading Position Grids in User Control using DevExpress
     ''' </summary>

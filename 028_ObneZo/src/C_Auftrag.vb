@@ -272,7 +272,7 @@ Public Class C_Auftrag
         ' case it is " (*)". A 42-character name becomes 50 characters with " (Kopie)". A
         ' 45-character name becomes 49 characters with " (*)". For a 50-character name, Left cuts
         ' the marker off entirely.
-        C_Layout.ExecuteFormatSQL("AUFTRAG_KOPF", "ID", pIDAuftragKopfCopy,
+        LanviVo.C_Layout.ExecuteFormatSQL("AUFTRAG_KOPF", "ID", pIDAuftragKopfCopy,
                                       New Object(,) {{"NUMMER", ucNummer},
                                                      {"NAME", Left(StrMaxName & If(Len(StrMaxName & " (Kopie)") > 50, " (*)", " (Kopie)"), 50)},
                                                      {"ID_ACL", C_SharedData.ID_ACL},

@@ -1,3 +1,5 @@
+Imports CalbeTra.c_format
+Imports DorlaVex.C_Data
 Imports CalbeTra
 Imports LanviVo
 Imports DorlaVex

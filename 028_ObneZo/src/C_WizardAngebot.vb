@@ -1,3 +1,4 @@
+Imports WfpSVGImageGallery
 Imports System.Windows.Forms
 Imports Microsoft.Data.SqlClient
 Imports DevExpress.XtraEditors

@@ -1,3 +1,4 @@
+Imports CylaRa
 Imports ObneZo.C_Angebot
 Imports LanviVo
 Imports DorlaVex

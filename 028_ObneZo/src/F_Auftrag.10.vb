@@ -41,7 +41,7 @@ Partial Public Class F_Auftrag
     Private Sub uchInterZust_ValuePressCtrl() Handles uchInterZust.ValuePressCtrl
         With New F_Adresse_Suchen
             ' ValuePressCtrlOK is set only when the search dialog returns True.
-            If .Run(uchInterZust.ValueID, "ADR_ARBEI_HELP") Then uchInterZust.ValuePressCtrlOK = "ID"
+            If .Run(uchInterZust.ValueID, "ADR_ARBEI_HELP", LanviVo.C_SharedData.ID_ACL) Then uchInterZust.ValuePressCtrlOK = "ID"
         End With
     End Sub
 

@@ -232,7 +232,7 @@ Partial Public Class F_Rech
             DirectCast(docVertrag.CustomHeaderButtons(ix), DevExpress.XtraEditors.ButtonPanel.IBaseButton).Properties.Visible = False
         Next
         ' Contract editor header buttons are hidden here and shown again in docVertrag_Restored.
-        DirectCast(DirectCast(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document).MaximizedControl, ucVertragKopf_edit).Run(IdVertragKopf, True, False, KatTyp)
+        DirectCast(DirectCast(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document).MaximizedControl, ucVertragKopf_edit).Run(IdVertragKopf, True, False, KatTyp, 0)
 
         rcRech.Minimized = True
         rcRech.ShowPageHeadersMode = ShowPageHeadersMode.Show

@@ -154,7 +154,7 @@ Partial Public Class F_VermHolzZustTable
             aryData.Add(Convert.ToInt32(Mid(gvIZ.VisibleColumns(i).Tag, InStr(gvIZ.VisibleColumns(i).Tag, "_") + 1)))
         Next
 
-        Dim f As New F_ColumnSelect
+        Dim f As New CalneRio.F_ColumnSelect
         If f.Run(TypIZ, aryData, cbMain, bbiLvSpaltenAusgewahlte.Caption, "") Then
             bolChange = True
             ' The tag is rebuilt as the semicolon list of chosen column numbers, then the columns

@@ -43,7 +43,7 @@ Public Class F_VermWizzard
             strTable = ""
             wizardModel = New C_WizardLosVorgabe(Me)
             AddPageToWizard(New ucVermAuswahl(SelectedNode, "", 1), C_Loc.MeldungText("IN-G1-08{}"))
-        ElseIf Left(SelectedNode, 9) = "ANGEBOTFA" Then
+        ElseIf Strings.Left(SelectedNode, 9) = "ANGEBOTFA" Then
             Me.Text = ColString.Item("7") & " " & ColString.Item("1926")
             strTable = "ANGEBOT_KOPF"
             wizardModel = New C_WizardAngebot(Me, Mid(SelectedNode, 11), IdKopfCopySource)
@@ -53,7 +53,7 @@ Public Class F_VermWizzard
                 AddPageToWizard(New ucVermAuswahl("COPY_ANGEBOT_KOPF", Mid(SelectedNode, 11), 1), C_Loc.MeldungText("IN-G1-08{" & ColString.Item("2628") & "}"))
             End If
 
-        ElseIf Left(SelectedNode, 6) = "RECHFA" Then
+        ElseIf Strings.Left(SelectedNode, 6) = "RECHFA" Then
             Me.Text = ColString.Item("7") & " " & ColString.Item("1241")
             strTable = "RECH_KOPF"
             wizardModel = New C_WizardRechnung(Me, Mid(SelectedNode, 8), IdKopfCopySource)

@@ -1,3 +1,9 @@
+Imports LanviVo.C_Layout
+Imports LanviVo.C_Position
+Imports LanviVo.C_Comm
+Imports LanviVo.C_MssgBox
+Imports ObneZo.c_vertrag
+Imports DorlaVex.C_Data
 Imports CalbeTra.c_format
 Imports LanviVo
 Imports DorlaVex

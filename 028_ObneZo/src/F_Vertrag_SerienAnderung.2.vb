@@ -1,3 +1,5 @@
+Imports LanviVo.C_Optionen
+Imports LanviVo.C_Position
 Imports DevExpress.XtraEditors
 Imports System.ComponentModel
 Imports DevExpress.Utils

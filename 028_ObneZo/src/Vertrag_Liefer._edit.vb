@@ -141,7 +141,7 @@ Partial Public Class ucVertragLiefer_edit
                     For i As Integer = (Year(LIEFERZEIT_VON)) To (Year(LIEFERZEIT_BIS))
                         dt1.Columns.Add("SOLL_COL" & s2.Count, Type.GetType("System.Int32"))
                         dt1.Columns.Add("IST_COL" & s2.Count, Type.GetType("System.Int32"))
-                        s2.Add(c_vertrag.Conv_Monat_Jahr_To_Txt(2, i))
+                        s2.Add(c_vertrag.Conv_Monat_Jahr_To_Txt(2, i, 0))
                     Next
 
                 Case 3 'HalbJahr

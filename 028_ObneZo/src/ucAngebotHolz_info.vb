@@ -1,3 +1,4 @@
+Imports JalviVia.C_GridDX
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
@@ -178,7 +179,7 @@ Public Class ucAngebotHolz_info
         For i = 0 To UBound(ArrayCol)
             SelectedCol.Add(ArrayCol(i))
         Next
-        Dim frm = New F_ColumnSelect
+        Dim frm = New CalneRio.F_ColumnSelect
         If frm.Run("ANGEBOT_HDS", SelectedCol, cbMain) Then
             gvHolz.Tag = ""
             For i = 0 To SelectedCol.Count - 1

@@ -17,7 +17,7 @@ Partial Public Class ucAngebotKopf_edit
     End Sub
 
     Private bolGoNextStepWizard As Boolean = False
-    Private ColString As Hashtable = WfpLocCore.C_Loc.LoadColString(0, "823,824", "")
+    Private ColString As Collection = WfpLocCore.C_Loc.LoadColString(0, "823,824", "")
 
     Public ReadOnly Property IsGoNextStepWizard As Boolean
         Get

@@ -1,3 +1,4 @@
+Imports WfpNGgen.C_Gen
 Imports MidetorNGgen.C_Gen
 Imports DorlaVex.C_Data
 

@@ -217,7 +217,7 @@ Public Class ucHolzZustTable
     End Sub
 
     Private Sub OnSpaltenShow()
-        Dim frm As F_ColumnSelect
+        Dim frm As CalneRio.F_ColumnSelect
         Dim arrConf As New ArrayList
         Dim arrCol As New ArrayList
         Dim pConf As String() = Me.gvHolz.Tag.ToString().Split(";")
@@ -225,7 +225,7 @@ Public Class ucHolzZustTable
             arrConf.Add(pConf(ix))
         Next
 
-        frm = New F_ColumnSelect()
+        frm = New CalneRio.F_ColumnSelect()
         If frm.Run(TypIZ, arrConf, cbMain) Then
             Me.gvHolz.Tag = ""
             For ix As Integer = 0 To arrConf.Count - 1

@@ -332,7 +332,7 @@ Partial Public Class ucVertragKopf_edit
     Private Sub EnableButtons(Value As Boolean)
 
         ' The form fields are enabled only while editing.
-        C_Layout.EnabledGroupBoxDX(Not Value, gcForm)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not Value, gcForm)
 
         bbiBearbeiten.Enabled = Not bolReadOnly And Value
         bbiSpeichern.Enabled = Not Value

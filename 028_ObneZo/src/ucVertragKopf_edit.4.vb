@@ -1,6 +1,7 @@
 Option Strict Off
 Option Explicit On
 
+Imports LanviVo.C_Layout
 Imports Microsoft.Data.SqlClient
 Imports LanviVo
 Imports ObraBex

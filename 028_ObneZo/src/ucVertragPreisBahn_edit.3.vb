@@ -178,7 +178,7 @@ Partial Public Class ucVertragPreisBahn_edit
             For II As Int32 = 0 To gvPreis.Columns.Count - 1
                 If gvPreis.Columns(II).Visible = True Then
                     Dim dddv = gvPreis.Columns(II).FieldName
-                    Dim findRows = From dres In DefaultLayout Select dres Where dres.ColField = dddv
+                    Dim findRows = From dres In DefaultLayout Select dres Where dres.ColName = dddv
                     Dim z As ColSettings = findRows.FirstOrDefault
                     If Not z Is Nothing Then
                         With gvPreis.Columns(II)

@@ -92,7 +92,7 @@ Partial Public Class ucVertragPreis_edit
                 uccNichtDrucken.ValueChecked = False
                 ucrArtikelBeschreibung.Value = ""
 
-                C_Layout.ClearGroupBoxControlsValue(gcAushaltungskriterien)
+                JalviVia.C_Layout.ClearGroupBoxControlsValue(gcAushaltungskriterien)
             Else
                 uctBezeichnung.Value = row.Item("BEZEICHNUNG").ToString
                 ' Reset here; schnellSelektion_Get sets it again from the selection string.
@@ -290,7 +290,7 @@ Partial Public Class ucVertragPreis_edit
     ''' edit mode: only Save and Cancel are active.
     ''' </summary>
     Private Sub EnableButtons(ByVal pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Row-bound actions need a focused row whose ID is not DBNull.
         bbiBearbeiten.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
@@ -344,7 +344,7 @@ Partial Public Class ucVertragPreis_edit
         uccSelektion.ValueChecked = False
         ucrArtikelBeschreibung.Value = ""
 
-        Call C_Layout.ClearGroupBoxControlsValue(gcAushaltungskriterien)
+        Call JalviVia.C_Layout.ClearGroupBoxControlsValue(gcAushaltungskriterien)
 
         ' Focus is set only when bolNew is False.
         If Not bolNew Then

@@ -23,6 +23,13 @@ namespace DevExpress.Utils
         public void Reset() { font = null; ForeColor = Color.Empty; BackColor = Color.Empty; BackColor2 = Color.Empty; BorderColor = Color.Empty; FontSizeDelta = 0; FontStyleDelta = FontStyle.Regular; }
         public bool ShouldSerialize() { return font != null || !ForeColor.IsEmpty || !BackColor.IsEmpty || !BackColor2.IsEmpty || !BorderColor.IsEmpty || FontSizeDelta != 0 || FontStyleDelta != FontStyle.Regular; }
         public Color ForeColor { get; set; }
+        /// <summary>Fills the area with the back color, when the cache draws on a Graphics.</summary>
+        public void FillRectangle(object cache, Rectangle bounds)
+        {
+            var g = cache as Graphics;
+            if (g == null || bounds.IsEmpty) return;
+            using (var b = new SolidBrush(BackColor.IsEmpty ? SystemColors.Window : BackColor)) g.FillRectangle(b, bounds);
+        }
         public Color BackColor { get; set; }
         public Color BackColor2 { get; set; }
         public System.Drawing.Drawing2D.LinearGradientMode GradientMode { get; set; }

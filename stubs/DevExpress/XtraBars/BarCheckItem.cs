@@ -5,6 +5,8 @@ namespace DevExpress.XtraBars
     {
         bool isChecked;
         public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
+        /// <summary>An item made in code for a ribbon: it joins the ribbon's items.</summary>
+        public BarCheckItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager) : this() { if (manager != null && manager.Ribbon != null) manager.Ribbon.Items.Add(this); }
         public bool BindableChecked { get { return Checked; } set { Checked = value; } }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public BarCheckStyles CheckStyle { get; set; }

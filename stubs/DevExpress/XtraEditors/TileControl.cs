@@ -15,8 +15,15 @@ namespace DevExpress.XtraEditors
         public event TileItemClickEventHandler ItemClick;
         public event TileItemClickEventHandler ItemDoubleClick;
 
+        private int updateCount;
+        public void BeginUpdate() { updateCount++; }
+        public void EndUpdate() { if (updateCount > 0) updateCount--; if (updateCount == 0) OnPropertiesChanged(); }
+        /// <summary>As a click on the tile: the item's and the control's ItemClick.</summary>
+        public void PerformItemClick(TileItem item) { item.OnItemClick(); if (item.Enabled) ItemClick?.Invoke(this, new TileItemEventArgs { Item = item }); }
+
         public void OnPropertiesChanged()
         {
+            if (updateCount > 0) return;
             SuspendLayout();
             Controls.Clear();
             int columns = ColumnCount > 0 ? ColumnCount : 1;
@@ -29,7 +36,7 @@ namespace DevExpress.XtraEditors
                     var button = new Button { Text = item.Text, Name = item.Name, Enabled = item.Enabled, Width = width > 40 ? width : 120, Height = 80, Tag = item };
                     if (item.AppearanceItem.Normal.Options.UseBackColor) button.BackColor = item.AppearanceItem.Normal.BackColor;
                     if (item.Elements.Count > 0 && item.Elements[0].Image != null) { button.Image = item.Elements[0].Image; button.TextImageRelation = TextImageRelation.ImageAboveText; }
-                    button.Click += (s, e) => { item.OnItemClick(); if (item.Enabled) ItemClick?.Invoke(this, new TileItemEventArgs { Item = item }); };
+                    button.Click += (s, e) => PerformItemClick(item);
                     button.DoubleClick += (s, e) => { if (item.Enabled) ItemDoubleClick?.Invoke(this, new TileItemEventArgs { Item = item }); };
                     Controls.Add(button);
                 }

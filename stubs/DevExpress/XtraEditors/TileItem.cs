@@ -13,6 +13,10 @@ namespace DevExpress.XtraEditors
         public int Id { get; set; }
         public bool Checked { get; set; }
         public string Name { get; set; }
+        public object Tag { get; set; }
+        /// <summary>The first element's image.</summary>
+        public System.Drawing.Image Image { get { return Elements.Count > 0 ? Elements[0].Image : null; } set { if (Elements.Count == 0) Elements.Add(new TileItemElement()); Elements[0].Image = value; } }
+        public void PerformItemClick() { if (Control is TileControl tc) tc.PerformItemClick(this); else OnItemClick(); }
         public TileItemSize ItemSize { get; set; }
         public int RowCount { get; set; }
         public TileGroup Group { get; internal set; }

@@ -4,6 +4,7 @@ namespace DevExpress.XtraEditors
 {
     public class TileItemElementImageOptions
     {
+        public System.Drawing.Image Image { get; set; }
         public TileItemContentAlignment ImageAlignment { get; set; }
         public TileItemImageScaleMode ImageScaleMode { get; set; }
         public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }

@@ -12,6 +12,7 @@ namespace DevExpress.XtraEditors
     {
         object editValue;
         public TrackBarControl() { Properties = new RepositoryItemTrackBar(this); editValue = Value; }
+        public object MenuManager { get; set; }
         public event EventHandler EditValueChanged;
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]

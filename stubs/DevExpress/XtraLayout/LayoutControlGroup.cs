@@ -12,6 +12,7 @@ namespace DevExpress.XtraLayout
         public GroupStyle GroupStyle { get; set; }
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
         public bool GroupBordersVisible { get; set; } = true;
+        public bool AllowCustomizeChildren { get; set; } = true;
     }
 
 }

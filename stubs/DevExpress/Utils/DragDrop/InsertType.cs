@@ -2,5 +2,5 @@
 
 namespace DevExpress.Utils.DragDrop
 {
-    public enum InsertType { None, Before, After, AsChild }
+    public enum InsertType { None, Before, After, AsChild, Between }
 }

@@ -13,6 +13,13 @@ namespace DevExpress.XtraBars.Navigation
         NavigationPageBase selected;
         public List<NavigationPageBase> Pages { get; } = new List<NavigationPageBase>();
         public DefaultBoolean AllowTransitionAnimation { get; set; }
+        public DevExpress.Utils.Animation.Transitions TransitionType { get; set; }
+        /// <summary>The selected page's index in Pages, -1 for none; setting it shows that page (added to the frame's controls first).</summary>
+        public int SelectedPageIndex
+        {
+            get { return selected == null ? -1 : Pages.IndexOf(selected); }
+            set { if (value < 0 || value >= Pages.Count) return; var p = Pages[value]; if (!Controls.Contains(p)) Controls.Add(p); SelectedPage = p; }
+        }
         public void BeginInit() { }
         public void EndInit() { }
         public event EventHandler<SelectedPageChangedEventArgs> SelectedPageChanged;

@@ -49,6 +49,7 @@ namespace DevExpress.XtraBars.Ribbon
         public DefaultBoolean ShowExpandCollapseButton { get; set; }
         public CommandLayout CommandLayout { get; set; }
         public bool Minimized { get; set; }
+        public bool AutoSizeItems { get; set; }
         public bool ShowToolbarCustomizeItem { get; set; } = true;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RibbonPageCollection Pages { get; } = new RibbonPageCollection();

@@ -7,6 +7,8 @@ namespace DevExpress.XtraEditors.ButtonsPanelControl
     public class GroupBoxButton : DevExpress.XtraBars.Docking.CustomHeaderButton
     {
         public GroupBoxButton() { }
+        public GroupBoxButton(string caption, bool useCaption, ButtonImageOptions imageOptions, ButtonStyle style, string toolTip, int width, bool enabled, object superTip, bool useImage, bool isChecked, bool visible, object tag)
+            : this(caption, useCaption, imageOptions, style, toolTip, width, enabled, superTip, useImage, isChecked, visible, tag, -1) { }
         public GroupBoxButton(string caption, bool useCaption, ButtonImageOptions imageOptions, ButtonStyle style, string toolTip, int width, bool enabled, object superTip, bool useImage, bool isChecked, bool visible, object tag, int groupIndex)
         {
             Caption = caption; ImageOptions.Assign(imageOptions); Style = style; Enabled = enabled; Checked = isChecked; Visible = visible; Tag = tag; GroupIndex = groupIndex;

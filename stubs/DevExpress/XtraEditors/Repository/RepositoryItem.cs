@@ -23,6 +23,7 @@ namespace DevExpress.XtraEditors.Repository
         public virtual bool ReadOnly { get; set; }
         public ExportMode ExportMode { get; set; }
         public bool AllowHtmlDraw { get; set; }
+        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         /// <summary>Raised by the in-place editors of a grid or tree that use these settings.</summary>
         public event DevExpress.XtraEditors.Controls.ChangingEventHandler EditValueChanging;
         public event EventHandler EditValueChanged;

@@ -8,6 +8,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         public DevExpress.XtraEditors.Controls.EditorButtonCollection Buttons { get; } = new DevExpress.XtraEditors.Controls.EditorButtonCollection();
         public TextEditStyles TextEditStyle { get; set; }
+        public BorderStyles ButtonsStyle { get; set; }
         public event ButtonPressedEventHandler ButtonClick;
         /// <summary>Raised when a button is pressed, before ButtonClick.</summary>
         public event ButtonPressedEventHandler ButtonPressed;

@@ -8,7 +8,6 @@ namespace DevExpress.XtraEditors.Repository
     {
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RadioGroupItemCollection Items { get; } = new RadioGroupItemCollection();
-        public BorderStyles BorderStyle { get; set; }
         public int Columns { get; set; }
     }
 }

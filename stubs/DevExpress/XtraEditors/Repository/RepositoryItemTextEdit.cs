@@ -12,7 +12,6 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Lines a memo editor shows (MemoEdit's properties; 0: as many as fit).</summary>
         public int LinesCount { get; set; }
         public RepositoryItemTextEdit() { AdvancedModeOptions = new DevExpress.XtraEditors.TextEditAdvancedModeOptions(this); }
-        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         /// <summary>Passed on to the owning text box; 0 is no limit.</summary>
         public int MaxLength

@@ -4,5 +4,8 @@ using System.Collections.ObjectModel;
 
 namespace DevExpress.XtraEditors.Repository
 {
-    public class TrackBarLabelCollection : Collection<TrackBarLabel> { }
+    public class TrackBarLabelCollection : Collection<TrackBarLabel>
+    {
+        public void AddRange(TrackBarLabel[] labels) { foreach (var l in labels) Add(l); }
+    }
 }

@@ -11,12 +11,14 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
         public int VisibleIndex { get; set; }
         public bool Visible { get; set; } = true;
         public int Width { get; set; } = 75;
+        public int MinWidth { get; set; }
+        public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public object Tag { get; set; }
         /// <summary>Whether the band stays at a side when scrolled; kept, not drawn.</summary>
         public DevExpress.XtraGrid.Columns.FixedStyle Fixed { get; set; }
         public DevExpress.Utils.AppearanceObject AppearanceHeader { get; } = new DevExpress.Utils.AppearanceObject();
         public GridBandCollection Children { get; } = new GridBandCollection();
         /// <summary>The columns whose OwnerBand this band is.</summary>
-        public List<BandedGridColumn> Columns { get; } = new List<BandedGridColumn>();
+        public GridBandColumnCollection Columns { get; } = new GridBandColumnCollection();
     }
 }

@@ -17,6 +17,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void RefreshData() { }
         public string Name { get; set; } = "";
         public object Tag { get; set; }
+        /// <summary>The rows a view shows; a view without data rows has none.</summary>
+        public virtual int RowCount { get { return 0; } }
         public string ViewCaption { get; set; } = "";
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         /// <summary>Raised when the grid control is double-clicked.</summary>

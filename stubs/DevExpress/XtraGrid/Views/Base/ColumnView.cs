@@ -63,7 +63,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : System.Windows.Forms.ListBindingHelper.GetList(src) as IList; }
         }
-        public int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
+        public override int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
         public int DataRowCount { get { return RowCount; } }
         public int GetRowHandle(int listSourceIndex) { return listSourceIndex; }
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
@@ -93,6 +93,19 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (Convert.ToString(GetRowCellValue(i, column)) == Convert.ToString(value)) return i;
             return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         }
+        /// <summary>The handle of the first row from startRowHandle on whose column shows the text, or GridControl.InvalidRowHandle.</summary>
+        public int LocateByDisplayText(int startRowHandle, GridColumn column, string text)
+        {
+            for (int i = Math.Max(0, startRowHandle); column != null && i < RowCount; i++)
+                if (GetRowCellDisplayText(i, column) == text) return i;
+            return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        }
+        public void MoveNext() { MoveBy(1); }
+        public bool IsLastRow { get { return FocusedRowHandle >= 0 && FocusedRowHandle == RowCount - 1; } }
+        /// <summary>Without multi-select there is no selection but the focused row, so nothing to unselect.</summary>
+        public virtual void UnselectRow(int rowHandle) { }
+        /// <summary>Deletes the selected rows, last first so the handles stay valid.</summary>
+        public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the list index, so this is the row's cell value.</summary>
         public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) { return GetRowCellValue(listSourceRowIndex, fieldName); }
         public int TopRowIndex { get; set; }

@@ -14,6 +14,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public int RowHandle { get; }
         public GridColumn Column { get; }
         public bool Handled { get; set; }
+        /// <summary>What the cell is drawn with: here the Graphics itself.</summary>
+        public object Cache { get { return Graphics; } }
+        /// <summary>The cell's area; cells are not laid out by the stand-in, so it is empty unless set.</summary>
+        public Rectangle Bounds { get; set; }
         /// <summary>The cell's appearance for this drawing; the stand-in does not paint it.</summary>
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
         /// <summary>The cell's value and the text shown for it; kept as set.</summary>

@@ -12,5 +12,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool EnableGroupPanelMenu { get; set; } = true;
         public bool ShowFooterItem { get; set; }
         public bool ShowGroupSummaryEditorItem { get; set; }
+        public bool ShowGroupSortSummaryItems { get; set; } = true;
     }
 }

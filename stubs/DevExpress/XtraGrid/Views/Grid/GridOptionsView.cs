@@ -5,6 +5,8 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool ShowGroupExpandCollapseButtons { get; set; } = true;
         public bool ShowGroupPanel { get; set; } = true;
+        public bool ShowGroupedColumns { get; set; }
+        public bool AllowHtmlDrawHeaders { get; set; }
         public bool RowAutoHeight { get; set; }
         /// <summary>Drawing settings the stand-in keeps but does not draw.</summary>
         public DevExpress.Utils.DefaultBoolean ShowHorizontalLines { get; set; }

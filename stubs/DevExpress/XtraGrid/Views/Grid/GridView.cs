@@ -70,7 +70,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!IsValidRowHandle(rowHandle)) return;
             if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
-        public void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
+        public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
@@ -88,9 +88,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
-        public void MoveNext() { MoveBy(1); }
         public int IndicatorWidth { get; set; } = -1;
-        public bool IsLastRow { get { return FocusedRowHandle >= 0 && FocusedRowHandle == RowCount - 1; } }
         /// <summary>Hit testing is not done; a point hits no row.</summary>
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
 

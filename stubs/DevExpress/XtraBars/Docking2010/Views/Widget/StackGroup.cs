@@ -2,8 +2,7 @@
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
     /// <summary>The root group of a widget view; only its orientation is kept.</summary>
-    public class StackGroup
+    public class StackGroup : DevExpress.XtraBars.Docking2010.Views.Tabbed.DockingContainer
     {
-        public System.Windows.Forms.Orientation Orientation { get; set; }
     }
 }

@@ -10,6 +10,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridColumn Column { get; }
         public int RowHandle { get; }
         public BaseEditViewInfo ViewInfo { get; } = new BaseEditViewInfo();
+        /// <summary>The repository item that edits and shows the cell: the column's editor.</summary>
+        public DevExpress.XtraEditors.Repository.RepositoryItem Editor { get { return Column?.ColumnEdit; } }
         /// <summary>The cell's value area; cells are not laid out by the stand-in, so it is empty.</summary>
         public System.Drawing.Rectangle CellValueRect { get; set; }
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
