@@ -16,5 +16,16 @@ namespace WfpSVGImageGallery
             if (string.IsNullOrEmpty(name)) return null;
             return Res.GetObject(name) as SvgImage;
         }
+
+        /// <summary>The icon at that position among the program's icons, taken in the order of their names; null outside.</summary>
+        public static SvgImage GetImageByIndex(int index)
+        {
+            var set = Res.GetResourceSet(System.Globalization.CultureInfo.InvariantCulture, true, true);
+            if (set == null || index < 0) return null;
+            var names = new System.Collections.Generic.List<string>();
+            foreach (System.Collections.DictionaryEntry e in set) if (e.Value is SvgImage) names.Add((string)e.Key);
+            names.Sort(System.StringComparer.Ordinal);
+            return index < names.Count ? (SvgImage)set.GetObject(names[index]) : null;
+        }
     }
 }
