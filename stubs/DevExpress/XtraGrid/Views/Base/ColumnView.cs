@@ -98,6 +98,19 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (Convert.ToString(GetRowCellValue(i, column)) == Convert.ToString(value)) return i;
             return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         }
+        /// <summary>The handle of the first row from startRowHandle on whose column shows the text, or GridControl.InvalidRowHandle.</summary>
+        public int LocateByDisplayText(int startRowHandle, GridColumn column, string text)
+        {
+            for (int i = Math.Max(0, startRowHandle); column != null && i < RowCount; i++)
+                if (GetRowCellDisplayText(i, column) == text) return i;
+            return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        }
+        public void MoveNext() { MoveBy(1); }
+        public bool IsLastRow { get { return FocusedRowHandle >= 0 && FocusedRowHandle == RowCount - 1; } }
+        /// <summary>Without multi-select there is no selection but the focused row, so nothing to unselect.</summary>
+        public virtual void UnselectRow(int rowHandle) { }
+        /// <summary>Deletes the selected rows, last first so the handles stay valid.</summary>
+        public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the list index, so this is the row's cell value.</summary>
         public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) { return GetRowCellValue(listSourceRowIndex, fieldName); }
         public int TopRowIndex { get; set; }
@@ -113,8 +126,6 @@ namespace DevExpress.XtraGrid.Views.Base
             if (l[rowHandle] is DataRowView v) v.Delete(); else l.RemoveAt(rowHandle);
             if (GridControl != null) GridControl.RefreshData();
         }
-        /// <summary>Deletes the selected rows, last first, so the handles of the others stay valid.</summary>
-        public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the index of the row in the DataSource's list.</summary>
         readonly System.Collections.Generic.Dictionary<GridColumn, string> columnErrors = new System.Collections.Generic.Dictionary<GridColumn, string>();
         public void SetColumnError(GridColumn column, string errorText) { if (column == null) return; if (string.IsNullOrEmpty(errorText)) columnErrors.Remove(column); else columnErrors[column] = errorText; }
