@@ -881,11 +881,11 @@ Public Class C_BririvoLieferschein
 
                 .ValueCaption = colString("2215")     ' Caption definieren
                 .ValueMaxLenght = 50                            ' Maximale Anzahl an Zeichen definieren
-                iv.gen(vText)                               'mögliche vorgeschlagene Nr. eintragen
+                iv.gen(vText, 0)                               'mögliche vorgeschlagene Nr. eintragen
                 ' In background there is no prompt, and a failed check ends with "".
                 If InBackground Then
                     ' wenn End = True dann fehlermeldung ausgegeben und neue gen machen
-                    If Not iv.Check(True, , 0) Then GoTo Ende
+                    If Not iv.Check(True, False, 0) Then GoTo Ende
                 Else
                     ' A number that is empty or not locked must be confirmed or typed by the user
                     ' until iv.Check accepts it. Cancelling ends with "".

@@ -23,6 +23,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraLayout
 Imports System.Drawing.Printing
+Imports ObneZo.C_Module
 
 
 Partial Public Class F_BRIRIVO_Abgleich

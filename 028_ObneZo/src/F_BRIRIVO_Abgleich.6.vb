@@ -8,6 +8,7 @@ Imports CalbeTra
 Imports JalviVia
 Imports CalneRio
 Imports LanviVo
+Imports ObneZo.C_Module
 
 Partial Public Class F_BRIRIVO_Abgleich
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

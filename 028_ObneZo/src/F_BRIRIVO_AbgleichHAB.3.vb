@@ -9,6 +9,7 @@ Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraEditors.Repository
 Imports System.Windows.Forms
+Imports ObneZo.C_Module
 
 Partial Public Class F_BRIRIVO_AbgleichHAB
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -10,6 +10,8 @@ Imports JalviVia.C_Layout
 Imports LanviVo.C_Layout
 Imports LanviVo.C_MssgBox
 Imports WfpLocCore.C_Loc
+Imports ObneZo.C_BririvoAnlieferbestatig
+Imports ObneZo.C_LogistikJALVEVIA_Comm
 Partial Public Class F_BRIRIVO_Anliefer_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

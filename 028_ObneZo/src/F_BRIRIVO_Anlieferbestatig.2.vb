@@ -1,3 +1,4 @@
+Imports ObneZo.C_BririvoAnlieferbestatig
 Partial Public Class F_BRIRIVO_Anlieferbestatig
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

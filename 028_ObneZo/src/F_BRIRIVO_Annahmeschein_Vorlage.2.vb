@@ -6,6 +6,7 @@ Imports DorlaVex
 Imports MidetorLocCore
 Imports CalneRio
 Imports MidetorAI
+Imports DorlaVex.C_Data
 
 Partial Public Class F_BRIRIVO_Annahmeschein_Vorlage
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -27,6 +27,14 @@ Imports CylaRa
 
 Partial Public Class F_BRIRIVO_BM
     Inherits RibbonForm
+    ' An ID of 0 is a new record; the lock key of a provision notice.
+    Private Const enNullstellen As Integer = 0
+    Private Const CONST_LOCK_ID_BEREITSMELDUNG As String = "ID_BEREITSMELDUNG"
+
+    ' The map's tooltip switch is kept for the user.
+    Private Sub Map_TooltipVisibilityChanged(pIsAlwaysVisible As Boolean)
+        C_Map.SetTooltipVisibility(pIsAlwaysVisible)
+    End Sub
 
 #Region "TAB Logistik"
 

@@ -87,9 +87,9 @@ Partial Public Class F_BRIRIVO_LSCH_Vorlage
         ' Each call hides every item in this group named "bbi…" or "bsi…". Items with other
         ' prefixes are left untouched.
         For i As Integer = 0 To rpgSpecialAktionen.ItemLinks.Count - 1
-            If Left(rpgSpecialAktionen.ItemLinks(i).Item.Name, 3) = "bbi" Then
+            If Strings.Left(rpgSpecialAktionen.ItemLinks(i).Item.Name, 3) = "bbi" Then
                 DirectCast(rpgSpecialAktionen.ItemLinks(i).Item, DevExpress.XtraBars.BarButtonItem).Visibility = DevExpress.XtraBars.BarItemVisibility.Never
-            ElseIf Left(rpgSpecialAktionen.ItemLinks(i).Item.Name, 3) = "bsi" Then
+            ElseIf Strings.Left(rpgSpecialAktionen.ItemLinks(i).Item.Name, 3) = "bsi" Then
                 DirectCast(rpgSpecialAktionen.ItemLinks(i).Item, DevExpress.XtraBars.BarSubItem).Visibility = DevExpress.XtraBars.BarItemVisibility.Never
             End If
         Next

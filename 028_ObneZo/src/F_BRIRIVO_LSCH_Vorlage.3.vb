@@ -2,6 +2,7 @@ Imports Microsoft.Data.SqlClient
 Imports LanviVo
 Imports DorlaVex
 Imports CalneRio
+Imports DorlaVex.C_Data
 
 Partial Public Class F_BRIRIVO_LSCH_Vorlage
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -9,6 +9,7 @@ Imports DevExpress.XtraGrid
 Imports WfpNGgen
 Imports DorlaVex.C_Data
 Imports WfpNGgen.C_Selection
+Imports ObneZo.C_Module
 
 Partial Public Class F_BRIRIVO_Lieferschein_Suchen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -6,6 +6,7 @@ Imports DorlaVex
 Imports CalneRio
 Imports DorlaVex.C_Data
 Imports LanviVo.C_Position
+Imports CalbeTra.c_format
 
 Partial Class F_BRIRIVO_TA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -9,6 +9,7 @@ Imports CalbeTra
 Imports DorlaVex
 Imports MidetorLocCore
 Imports ObneZo.MidetorNGgen
+Imports DorlaVex.C_Data
 
 Partial Public Class F_BRIRIVO_TA_Assistant
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

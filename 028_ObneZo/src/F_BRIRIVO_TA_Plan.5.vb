@@ -5,6 +5,8 @@ Imports Microsoft.Data.SqlClient
 Imports CalbeTra
 Imports JalviVia
 Imports DorlaVex
+Imports DorlaVex.C_Data
+Imports JalviVia.C_GridDX
 
 Partial Public Class F_BRIRIVO_TA_Plan
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -23,6 +23,7 @@ Imports DevExpress.DataAccess.Native.ObjectBinding
 Imports DevExpress.XtraCharts
 Imports DevExpress.XtraEditors.Container
 Imports DevExpress.XtraEditors.Repository
+Imports CalbeTra.c_format
 Partial Public Class F_BRIRIVO_TA_PlanWerk
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

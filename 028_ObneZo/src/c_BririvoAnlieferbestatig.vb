@@ -15,6 +15,11 @@ Imports CalneRio
 Imports db = DorlaVex.C_Data
 
 Public Class C_BririvoAnlieferbestatig
+    ''' <summary>Status a delivery confirmation is saved with (10 new, 20 in progress, 30 cancelled).</summary>
+    Public Enum eAnlieferStatus
+        InBearbeitungAnlieferung = 20
+        StorniertAnlieferung = 30
+    End Enum
     ''' <summary>
     ''' Runs before any shared member, so C_LogistikDLL always carries the current user and ACL.
     ''' </summary>

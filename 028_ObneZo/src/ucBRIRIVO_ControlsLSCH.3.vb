@@ -21,6 +21,8 @@ Imports DorlaVex.C_Data
 Imports LanviVo.C_Comm
 Imports LanviVo.C_Layout
 Imports LanviVo.C_MssgBox
+Imports Microsoft.Data
+Imports CalneRio.C_Uni
 
 
 Partial Public Class ucBRIRIVO_ControlsLSCH
@@ -271,7 +273,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCH
             ' is empty. Otherwise the check fails without a message.
             If IsVorlage = False AndAlso ID_Kopf = 0 AndAlso Not Cl_GenNr.Check Then
                 If Not Cl_GenNr.AllowManualEdit AndAlso Not Cl_GenNr.isPossibleGen AndAlso Me.uctTLFSNr.Value = "" Then
-                    ucMssgBox("Keine Nummerngenerierung in Einstellungen$", ucMssgBoxTyp.Critical, "", "")
+                    C_MssgBox.ucMssgBox("Keine Nummerngenerierung in Einstellungen$", ucMssgBoxTyp.Critical, "", "")
                     checkOK = False
                 Else
                     checkOK = False

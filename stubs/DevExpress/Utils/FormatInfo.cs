@@ -19,5 +19,7 @@ namespace DevExpress.Utils
                 return ((IFormattable)val).ToString(FormatString, null);
             return val.ToString();
         }
+        /// <summary>A custom formatter (kept; used for FormatType.Custom).</summary>
+        public IFormatProvider Format { get; set; }
     }
 }

@@ -19,5 +19,6 @@ namespace DevExpress.XtraBars
         public DockingProperties PropertiesDocking { get; } = new DockingProperties();
         public void BeginInit() { }
         public void EndInit() { }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

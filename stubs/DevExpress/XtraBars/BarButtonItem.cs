@@ -4,7 +4,7 @@ using System.ComponentModel;
 
 namespace DevExpress.XtraBars
 {
-    public class BarButtonItem : BarItem
+    public class BarButtonItem : BarButtonItemLink
     {
         public BarButtonStyle ButtonStyle { get; set; }
         public BarItemAppearances ItemAppearance { get; } = new BarItemAppearances();

@@ -18,5 +18,7 @@ namespace DevExpress.XtraBars
             get { return editValue; }
             set { if (Equals(value, editValue)) return; editValue = value; EditValueChanged?.Invoke(this, EventArgs.Empty); }
         }
+        public DevExpress.Utils.HorzAlignment CaptionAlignment { get; set; }
+        public int CaptionToEditorIndent { get; set; }
     }
 }

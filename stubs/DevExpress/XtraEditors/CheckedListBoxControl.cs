@@ -48,5 +48,6 @@ namespace DevExpress.XtraEditors
             /// <summary>Adds an item checked or not; a list box item is always enabled, so enabled is not kept.</summary>
             public int Add(object item, CheckState check, bool enabled) { return Add(item, check); }
         }
+        public int CheckedItemsCount { get { return CheckedItems.Count; } }
     }
 }

@@ -20,5 +20,10 @@ namespace DevExpress.XtraEditors.Controls
         public bool Enabled { get; set; } = true;
         public bool Visible { get; set; } = true;
         public object Tag { get; set; }
+        public int Width { get; set; } = -1;
+        public bool IsDefaultButton { get; set; }
+        /// <summary>Raised by PerformClick (the editor raises its ButtonClick as well).</summary>
+        public event EventHandler Click;
+        public void PerformClick() { Click?.Invoke(this, EventArgs.Empty); }
     }
 }

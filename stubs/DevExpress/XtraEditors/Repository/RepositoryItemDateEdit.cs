@@ -25,5 +25,6 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHeaderHighlight { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHighlight { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject AppearanceWeekNumber { get; } = new DevExpress.Utils.AppearanceObject();
+        public DevExpress.Utils.DefaultBoolean CalendarDateEditing { get; set; }
     }
 }

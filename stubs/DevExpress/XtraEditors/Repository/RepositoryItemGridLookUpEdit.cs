@@ -7,7 +7,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemGridLookUpEdit : RepositoryItemLookUpEditBase
     {
         public GridLookUpViewType ViewType { get; set; }
-        public GridView View { get; } = new GridView();
+        public GridView View { get; set; } = new GridView();
         /// <summary>Makes a column of the view for every field of the DataSource.</summary>
         public void PopulateViewColumns() { View.PopulateColumns(DataSource); }
     }

@@ -17,5 +17,20 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>The DataSource row whose ValueMember equals the value, or null.</summary>
         public object GetDataSourceRowByKeyValue(object keyValue) { return GetRowByKeyValue(keyValue); }
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHeader { get; } = new DevExpress.Utils.AppearanceObject();
+        public int PopupWidth { get; set; }
+        public DevExpress.XtraEditors.PopupWidthMode PopupWidthMode { get; set; }
+        /// <summary>One column a field of the first DataSource row's properties (a DataRowView's columns).</summary>
+        public void PopulateColumns()
+        {
+            Columns.Clear();
+            var list = DataSource == null ? null : System.Windows.Forms.ListBindingHelper.GetList(DataSource) as System.Collections.IEnumerable;
+            if (list == null) return;
+            foreach (var row in list)
+            {
+                foreach (System.ComponentModel.PropertyDescriptor p in System.ComponentModel.TypeDescriptor.GetProperties(row))
+                    Columns.Add(new LookUpColumnInfo(p.Name, p.Name));
+                break;
+            }
+        }
     }
 }

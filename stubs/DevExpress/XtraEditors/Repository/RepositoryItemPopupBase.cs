@@ -11,5 +11,10 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.ResizeMode PopupResizeMode { get; set; }
         public DevExpress.XtraEditors.Controls.PopupBorderStyles PopupBorderStyle { get; set; }
         public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
+        /// <summary>Raised before the drop-down opens and when it closes (by the editor that shows it).</summary>
+        public event System.ComponentModel.CancelEventHandler BeforePopup;
+        public event DevExpress.XtraEditors.Controls.ClosedEventHandler Closed;
+        internal void RaiseBeforePopup(object sender, System.ComponentModel.CancelEventArgs e) { BeforePopup?.Invoke(sender, e); }
+        internal void RaiseClosed(object sender, DevExpress.XtraEditors.Controls.ClosedEventArgs e) { Closed?.Invoke(sender, e); }
     }
 }

@@ -104,5 +104,12 @@ namespace DevExpress.XtraGrid.Columns
         public string ToolTip { get; set; } = "";
         public System.Drawing.StringAlignment ImageAlignment { get; set; }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
+        /// <summary>An unbound column's type and expression (kept; the stand-in computes no expression).</summary>
+        public Type UnboundDataType { get; set; } = typeof(void);
+        public DevExpress.Data.UnboundColumnType UnboundType { get; set; }
+        public string UnboundExpression { get; set; } = "";
+        public bool ShowUnboundExpressionMenu { get; set; }
+        /// <summary>The field that orders the groups of this column (kept).</summary>
+        public string FieldNameSortGroup { get; set; } = "";
     }
 }

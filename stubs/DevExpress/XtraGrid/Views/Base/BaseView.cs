@@ -35,6 +35,8 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
         protected internal void RaiseKeyUp(System.Windows.Forms.KeyEventArgs e) { KeyUp?.Invoke(this, e); }
         public event EventHandler Click;
+        /// <summary>Raised after the view's layout changes.</summary>
+        public event EventHandler Layout;
         protected internal void RaiseClick(EventArgs e) { Click?.Invoke(this, e); }
         /// <summary>Raised when the grid's data source (or the view's grid) changes.</summary>
         public event EventHandler DataSourceChanged;
@@ -54,7 +56,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void EndUpdate() { if (lockUpdate > 0) lockUpdate--; LayoutChanged(); }
         public bool IsUpdateLocked { get { return lockUpdate > 0; } }
         /// <summary>Shows the view's current columns in its grid, unless updates are locked.</summary>
-        public virtual void LayoutChanged() { if (lockUpdate == 0 && GridControl != null) GridControl.RefreshView(); }
+        public virtual void LayoutChanged() { if (lockUpdate == 0 && GridControl != null) GridControl.RefreshView(); if (lockUpdate == 0) Layout?.Invoke(this, EventArgs.Empty); }
 
         protected virtual XElement SaveLayoutCore() { return new XElement("XtraSerializer"); }
         protected virtual void RestoreLayoutCore(XElement root) { }

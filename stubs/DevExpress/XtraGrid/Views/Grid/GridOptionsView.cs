@@ -23,5 +23,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowViewCaption { get; set; }
         public bool ShowColumnHeaders { get; set; } = true;
         public bool ShowIndicator { get; set; } = true;
+        public bool AllowCellMerge { get; set; }
+        public bool ShowGroupedColumns { get; set; }
     }
 }

@@ -175,5 +175,12 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Conditional formats are not drawn by the stand-in: the lists keep what is added.</summary>
         public List<object> FormatConditions { get; } = new List<object>();
         public List<object> FormatRules { get; } = new List<object>();
+        /// <summary>Detail rows are not shown: expanding a master row raises MasterRowExpanded, collapsing does nothing.</summary>
+        public void SetMasterRowExpanded(int rowHandle, bool expanded) { if (expanded) ExpandMasterRow(rowHandle); }
+        /// <summary>Groups are always shown expanded by the stand-in.</summary>
+        public void SetRowExpanded(int rowHandle, bool expanded) { }
+        public void ExpandGroupRow(int rowHandle) { }
+        public void ClearFindFilter() { ApplyFindFilter(""); }
+        public void UpdateSummary() { LayoutChanged(); }
     }
 }
