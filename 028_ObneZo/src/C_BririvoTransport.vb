@@ -734,7 +734,7 @@ error1:
                 If strNumber <> "" Then
 
                     If ID_TransAuft > 0 Then
-                        Call C_Layout.ExecuteFormatSQL("TRANSPORTAUFTRAG", "ID", ID_TransAuft, {{"NUMMER", strNumber}, {"NUMBER_", intNumber}})
+                        Call LanviVo.C_Layout.ExecuteFormatSQL("TRANSPORTAUFTRAG", "ID", ID_TransAuft, {{"NUMMER", strNumber}, {"NUMBER_", intNumber}})
                     End If
 
                 End If

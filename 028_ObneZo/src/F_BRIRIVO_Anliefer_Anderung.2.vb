@@ -220,7 +220,7 @@ Partial Public Class F_BRIRIVO_Anliefer_Anderung
     Private Function ShowFieldChooser() As Boolean
         Dim bolRC As Boolean = False
         Dim C_SISSBConfig As ModuleConfig = Special_ComboTypFill()
-        Dim C_FieldAuswahl = New F_ColumnSelect
+        Dim C_FieldAuswahl = New CalneRio.F_ColumnSelect
         If C_FieldAuswahl.Run("ANLIEFERBESTAETIGUNG", arlUnlockFileds, C_SISSBConfig, MeldungText("IN-G1-19"), MeldungText("IN-AD-05")) = True Then
             bolRC = True
             LockFields(False)

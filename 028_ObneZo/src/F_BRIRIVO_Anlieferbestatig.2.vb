@@ -1,4 +1,5 @@
 Imports ObneZo.C_BririvoAnlieferbestatig
+Imports ObneZo.C_LogistikJALVEVIA_Comm
 Partial Public Class F_BRIRIVO_Anlieferbestatig
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

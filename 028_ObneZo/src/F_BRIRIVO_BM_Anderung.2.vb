@@ -279,13 +279,13 @@ Partial Public Class F_BRIRIVO_BM_Anderung
 
     Private Function ShowFieldChooser() As Boolean
 
-        Dim oSelect As F_ColumnSelect
+        Dim oSelect As CalneRio.F_ColumnSelect
         Dim bolRet As Boolean = False
         Dim oConfig As ModuleConfig
 
         oConfig = Special_ComboTypFill()
 
-        oSelect = New F_ColumnSelect
+        oSelect = New CalneRio.F_ColumnSelect
 
         If oSelect.Run("BER_MEL", arlUnlockFileds, oConfig, C_Loc.MeldungText("IN-G1-19"), C_Loc.MeldungText("IN-AD-05")) = True Then
             bolRet = True

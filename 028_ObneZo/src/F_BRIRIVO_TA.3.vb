@@ -7,6 +7,7 @@ Imports CalneRio
 Imports DorlaVex.C_Data
 Imports LanviVo.C_Position
 Imports CalbeTra.c_format
+Imports LanviVo.C_Lock
 
 Partial Class F_BRIRIVO_TA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -293,7 +293,7 @@ Partial Public Class F_BRIRIVO_TA_Anderung
 
         Dim myModConfig As CalbeTra.ModuleConfig = Special_ComboTypFill()
 
-        Dim myFrm As New F_ColumnSelect
+        Dim myFrm As New CalneRio.F_ColumnSelect
         Dim strMssg As String = C_Loc.MeldungText("IN-AD-05")
 
         ' Fields are unlocked and buttons enabled only when the chooser is confirmed. Values

@@ -110,7 +110,7 @@ Partial Public Class F_BRIRIVO_TA_Assistant
             Next
         End If
 
-        Dim treeViewSelektion As New F_ColumnSelect
+        Dim treeViewSelektion As New CalneRio.F_ColumnSelect
 
         If treeViewSelektion.Run(TypIZ, arlSpalte, cbMain) Then
 
@@ -191,7 +191,7 @@ Partial Public Class F_BRIRIVO_TA_Assistant
             arlSpalte.Add(Convert.ToInt32(Mid(gvData.Columns(h).Tag, InStr(gvData.Columns(h).Tag, "_") + 1)))
         Next
 
-        Dim LvSpalten As New F_ColumnSelect
+        Dim LvSpalten As New CalneRio.F_ColumnSelect
 
         If LvSpalten.Run(TypIZ, arlSpalte, cbMain) Then
 

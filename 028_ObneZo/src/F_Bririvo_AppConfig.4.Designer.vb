@@ -1,5 +1,12 @@
 Partial Class F_Bririvo_AppConfig
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+    ' The delivery-note page that InitializeComponentPart4 lays out (no other piece declares it).
+    Friend WithEvents xtpLieferschein As New DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents sccLieferschein As New DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents ucLSgrid As New ucBRIRIVO_AppConfig
+    Friend WithEvents NavBarControl1 As New DevExpress.XtraNavBar.NavBarControl
+    Friend WithEvents tcLieferschein As New DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpLieferscheinZuschnitt As New DevExpress.XtraTab.XtraTabPage
 
 ''' <summary>
 ''' Required method for Designer support - do not modify

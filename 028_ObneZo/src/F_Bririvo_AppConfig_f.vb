@@ -3,6 +3,7 @@ Imports DorlaVex
 Imports MidetorLocCore
 Imports ObneZo.SoltaRo
 Imports CalneRio
+Imports SoltaRo
 
 Partial Public Class F_Bririvo_AppConfig
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

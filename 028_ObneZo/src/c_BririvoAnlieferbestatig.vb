@@ -645,7 +645,7 @@ Public Class C_BririvoAnlieferbestatig
 
     Public Shared Function SetFreigabe(ByVal IDs As String) As Boolean
         SetFreigabe = False
-        Dim ids_Arr As String() = IDs.Split(",", StringSplitOptions.None)
+        Dim ids_Arr As String() = IDs.Split({","}, StringSplitOptions.None)
         IDs = ""
         For i As Integer = 0 To ids_Arr.Count - 1
             ' Only IDs the custom check does not reject (result >= 0) are released. CInt throws on

@@ -19,6 +19,7 @@ Imports ObraBex
 Imports DorlaVex
 Imports MidetorLocCore
 Imports ObneZo.SoltaRo
+Imports SoltaRo
 
 Public Class ucBRIRIVO_AppConfig
     Inherits DevExpress.XtraEditors.XtraUserControl

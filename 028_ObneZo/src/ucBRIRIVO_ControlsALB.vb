@@ -14,7 +14,7 @@ Public Class ucBRIRIVO_ControlsALB
     Private ColString As Collection = Nothing
 
 
-    Public Sub Init(_ID_Kopf As Integer, _IsVorlage As Boolean)
+    Public Sub Init(_ID_Kopf As Integer, Optional _IsVorlage As Boolean = False)
         ID_Kopf = _ID_Kopf
         IsVorlage = _IsVorlage
         ColString = MidetorLocCore.C_Loc.LoadColString(1, "2864", "")

@@ -81,7 +81,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
         LanviVo.C_Comm.uchSQL(uchKalamitat, "SELECT T_KALAMITAET.ID, T_KALAMITAET.KURZ,T_KALAMITAET.LANG  FROM T_KALAMITAET WHERE ISNULL(T_KALAMITAET.UNZULASSIG,0)=0 ORDER BY T_KALAMITAET.LDNR")
         LanviVo.C_Comm.uchSQL(uchNA, "SELECT T_NA.ID, T_NA.KURZ,T_NA.LANG  FROM T_NA WHERE ISNULL(T_NA.UNZULASSIG,0)=0 ORDER BY T_NA.LDNR")
     End Sub
-    Public Sub RefreshGrid(selID As Integer)
+    Public Sub RefreshGrid(Optional selID As Integer = 0)
 
         Dim IntHandel As Integer
         ' Focus is cleared before the data source is replaced. The new rows then get focus only

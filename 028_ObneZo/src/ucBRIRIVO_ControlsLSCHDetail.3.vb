@@ -11,7 +11,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
     ''' shown with its customer, unit price, unit and contract, next to the values of the order
     ''' chosen in uchDetailAuftrag.
     ''' </summary>
-    Public Sub RefreshVermarktung(ByVal Id_Detail As Integer)
+    Public Sub RefreshVermarktung(Optional ByVal Id_Detail As Integer = 0)
 
 
         Dim StrSQLDetailCondi As String = ""

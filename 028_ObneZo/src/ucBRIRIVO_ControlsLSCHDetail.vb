@@ -8,6 +8,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports ObneZo.LanreTo
 Imports DevExpress.XtraEditors.Repository
 Imports System.ComponentModel
+Imports LanreTo
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class ucBRIRIVO_ControlsLSCHDetail

@@ -28,5 +28,7 @@ namespace DevExpress.XtraEditors
             get { return Panel1Collapsed ? SplitPanelVisibility.Panel2 : Panel2Collapsed ? SplitPanelVisibility.Panel1 : SplitPanelVisibility.Both; }
             set { Panel1Collapsed = value == SplitPanelVisibility.Panel2; Panel2Collapsed = value == SplitPanelVisibility.Panel1; }
         }
+        /// <summary>Whether the panels' caption bar shows a close button (kept; the stand-in draws no caption bar).</summary>
+        public DevExpress.Utils.DefaultBoolean ShowCloseButton { get; set; }
     }
 }

@@ -10,5 +10,7 @@ namespace DevExpress.XtraEditors
         public void EndInit() { }
         public SplitGroupPanel() { Dock = DockStyle.Fill; }
         public int MinSize { get; set; }
+        /// <summary>Whether the panel shows its Text as a caption (kept; the stand-in draws no caption).</summary>
+        public bool ShowCaption { get; set; }
     }
 }

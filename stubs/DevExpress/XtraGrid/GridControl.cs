@@ -16,7 +16,7 @@ namespace DevExpress.XtraGrid
     /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
     /// child controls, but a text box while a cell is edited.
     /// </summary>
-    public class GridControl : Control, ISupportInitialize
+    public class GridControl : DevExpress.XtraEditors.Container.EditorContainer, ISupportInitialize
     {
         /// <summary>The handle of no row (as the view returns when a search finds none).</summary>
         public const int InvalidRowHandle = int.MinValue;
@@ -40,7 +40,6 @@ namespace DevExpress.XtraGrid
 
         public ViewRepositoryCollection Views { get; private set; }
         public ViewRepositoryCollection ViewCollection { get { return Views; } }
-        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         public RepositoryItemList RepositoryItems { get; } = new RepositoryItemList();
         public DevExpress.XtraEditors.ControlNavigator EmbeddedNavigator { get; } = new DevExpress.XtraEditors.ControlNavigator();
         public bool UseEmbeddedNavigator { get; set; }

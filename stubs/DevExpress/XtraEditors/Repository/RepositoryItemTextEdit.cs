@@ -27,7 +27,7 @@ namespace DevExpress.XtraEditors.Repository
             get => _passwordChar;
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
-        public bool AllowNullInput { get; set; } = true;
+        public DevExpress.Utils.DefaultBoolean AllowNullInput { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
         private ScrollBars _scrollBars;
         /// <summary>Passed on to the owning text box.</summary>
         public virtual ScrollBars ScrollBars

@@ -13,6 +13,7 @@ namespace DevExpress.XtraGrid.Localization
         MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns, MenuColumnFormatCondition, FindPanelClearButtonToolTip_SearchClear,
         MenuColumnClearFilter, MenuColumnSortGroup, PopupFilterClear, PopupFilterCustom, PopupFilterEmpty, PopupFilterNonEmpty,
         MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting,
-        MenuColumnGroupByThisColumn, MenuColumnUnGroupThisColumn, MenuColumnFilter, MenuColumnHide
+        MenuColumnGroupByThisColumn, MenuColumnUnGroupThisColumn, MenuColumnFilter, MenuColumnHide,
+        MenuConditionFilter, MenuColumnFilterPopup, MenuColumnFindFilter
     }
 }
