@@ -120,6 +120,8 @@ namespace DevExpress.XtraGrid.Views.Base
             return pd == null ? null : pd.GetValue(row);
         }
         /// <summary>The cell's text: the column's DisplayFormat, else (when that has no format) its ColumnEdit's display text.</summary>
+        /// <summary>The display text of the cell in the column of that field name ("" when there is no such column).</summary>
+        public string GetRowCellDisplayText(int rowHandle, string fieldName) { return GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName)); }
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
         {
             if (column == null) return "";
