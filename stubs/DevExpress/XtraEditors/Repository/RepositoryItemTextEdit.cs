@@ -28,6 +28,7 @@ namespace DevExpress.XtraEditors.Repository
         }
         public bool AllowNullInput { get; set; } = true;
         public bool ValidateOnEnterKey { get; set; }
+        public DevExpress.Utils.DefaultBoolean AllowNullInput { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
         private ScrollBars _scrollBars;
         /// <summary>Passed on to the owning text box.</summary>
         public virtual ScrollBars ScrollBars
