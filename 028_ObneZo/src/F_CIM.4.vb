@@ -5,6 +5,8 @@ Imports LanreTo
 Imports CalneRio.C_Uni
 Imports MidetorNGgen
 Imports WfpNGgen
+Imports ObneZo.C_LogistikJALVEVIA_Comm
+Imports ObneZo.c_hab
 Partial Public Class F_CIM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

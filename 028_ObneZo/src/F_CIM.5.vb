@@ -30,7 +30,7 @@ Partial Class F_CIM
         Dim Page = xtcCIM.SelectedTabPage.Name
         If Page = xtpKopf.Name Then
             ' Both header groups must pass their required-field check before anything is written.
-            If C_Layout.RequiredCheckDX("", Me.gcKopf) = False OrElse C_Layout.RequiredCheckDX("", Me.gcKopfFrei) = False Then
+            If LanviVo.C_Layout.RequiredCheckDX("", Me.gcKopf) = False OrElse LanviVo.C_Layout.RequiredCheckDX("", Me.gcKopfFrei) = False Then
                 Return
             End If
             ' Each leg tab validates itself in the order Inland, Ausland, Binnen. The first

@@ -9,6 +9,7 @@ Imports DorlaVex
 Imports ObraBex
 Imports DevExpress.XtraBars
 Imports DevExpress.AIIntegration
+Imports ObneZo.C_Module
 
 Partial Public Class F_CIM_Abgleich
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -11,6 +11,7 @@ Imports DevExpress.XtraBars.Ribbon
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraReports.UI
+Imports ObneZo.C_Module
 
 Partial Public Class F_CIM_AbgleichLfs
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
@@ -285,6 +286,24 @@ Partial Public Class F_CIM_AbgleichLfs
             Return Nothing
         End If
         Return gvCIM.GetDetailView(rowHandle, relationIndex)
+    End Function
+    ''' <summary>
+    ''' The buttons of a delivery-note line (LfsButtonEdit): "DEL" takes the focused line of the focused header's
+    ''' detail list off that header, "CHECK" and "UNCHECK" select or deselect it. False when no line is focused.
+    ''' </summary>
+    Private Function ShowGridHelpLFSDetail(ByVal pButtonTag As String) As Boolean
+        Dim gvLFS As GridView = getLFSView(gvCIM.FocusedRowHandle)
+        If gvLFS Is Nothing OrElse gvLFS.FocusedRowHandle < 0 OrElse gvLFS.GetDataRow(gvLFS.FocusedRowHandle) Is Nothing Then Return False
+        Dim drLFS As DataRow = gvLFS.GetDataRow(gvLFS.FocusedRowHandle)
+        Dim idCimKopf As Integer = CInt("0" & drLFS("ID_CIM_KOPF").ToString)
+        Dim idLfsDetail As Integer = CInt("0" & drLFS("ID").ToString)
+        Select Case pButtonTag
+            Case "DEL" : RemoveDetailData(idCimKopf, idLfsDetail)
+            Case "CHECK" : SetDetailData(idCimKopf, idLfsDetail, True)
+            Case "UNCHECK" : SetDetailData(idCimKopf, idLfsDetail, False)
+            Case Else : Return False
+        End Select
+        Return True
     End Function
 
 #End Region

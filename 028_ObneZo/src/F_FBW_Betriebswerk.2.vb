@@ -181,7 +181,7 @@ Partial Public Class F_FBW_Betriebswerk
         Return CStr(IdFBW_Kopf)
     End Function
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcControls)
 
         bbiClose.Enabled = pValue
         bbiInfo.Enabled = pValue
@@ -413,4 +413,8 @@ Partial Public Class F_FBW_Betriebswerk
 
     End Sub
 
+    ''' <summary>The user's choice to show the markers' tooltips always is stored for the next map.</summary>
+    Private Sub Map_TooltipVisibilityChanged(ByVal isAlwaysVisible As Boolean)
+        C_Map.SetTooltipVisibility(isAlwaysVisible)
+    End Sub
 End Class

@@ -367,7 +367,7 @@ Partial Public Class F_Foerder
 						If C_Data.Table("SELECT ID FROM FORDER_TATIGKEITSNACHWEIS_T_GEMARKUNG WHERE ID_FORDER_TATIGKEITSNACHWEIS = " & iIdTatigkeit & " AND ID_T_GEMARKUNG = " & CInt(sId)).Rows.Count = 0 Then
 							Dim iNewId As Integer = 0
 
-							C_Layout.ExecuteFormatSQL("FORDER_TATIGKEITSNACHWEIS_T_GEMARKUNG",
+							LanviVo.C_Layout.ExecuteFormatSQL("FORDER_TATIGKEITSNACHWEIS_T_GEMARKUNG",
 										 "ID", iNewId,
 										 {
 										{"ID_USERS", ID_User},
@@ -395,7 +395,7 @@ Partial Public Class F_Foerder
 					If sId <> "" Then
 						If C_Data.Table("SELECT ID FROM FORDER_TATIGKEITSNACHWEIS_T_QUASATOR WHERE ID_FORDER_TATIGKEITSNACHWEIS = " & iIdTatigkeit & " AND ID_T_QUASATOR = " & CInt(sId)).Rows.Count = 0 Then
 							Dim iNewId As Integer = 0
-							C_Layout.ExecuteFormatSQL("FORDER_TATIGKEITSNACHWEIS_T_QUASATOR",
+							LanviVo.C_Layout.ExecuteFormatSQL("FORDER_TATIGKEITSNACHWEIS_T_QUASATOR",
 										"ID", iNewId,
 										{
 										{"ID_USERS", ID_User},

@@ -87,8 +87,8 @@ Partial Public Class F_Lager
     ''' while editing.
     ''' </summary>
     Private Sub EnableButtons(pValue As Boolean)
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcKopf)
-        C_Layout.EnabledGroupBoxDX(Not pValue, grInventur)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcKopf)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, grInventur)
         Select Case xtc.SelectedTabPage.Name
             Case xtpBuchung.Name
                 bbiNeu.Enabled = False

@@ -157,7 +157,7 @@ Partial Public Class F_Lager_Buchung
     End Sub
     Private Sub EnableButtons(pValue As Boolean)
         ' In browse mode the input group is disabled. In edit mode the grid commands are disabled.
-        C_Layout.EnabledGroupBoxDX(Not pValue, gcData)
+        JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, gcData)
         bbiNeu.Enabled = pValue AndAlso Not bolReadOnly
         bbiBearbeiten.Enabled = pValue AndAlso Not bolReadOnly AndAlso gvLager.FocusedRowHandle >= 0
         bbiSpeichern.Enabled = Not pValue

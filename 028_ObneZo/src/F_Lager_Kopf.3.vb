@@ -153,12 +153,12 @@ Partial Public Class F_Lager_Kopf
         ' Both layouts must pass the required check. Otherwise nothing is written and
         ' EnableButtons(True) is not reached, so the button state that FormClosing and
         ' bbiSpeichernClose check stays unchanged.
-        If Not C_Layout.RequiredCheckDX("", gcLagerKopf) OrElse Not C_Layout.RequiredCheckDX("", gcReltable) Then Exit Sub
+        If Not LanviVo.C_Layout.RequiredCheckDX("", gcLagerKopf) OrElse Not LanviVo.C_Layout.RequiredCheckDX("", gcReltable) Then Exit Sub
 
         ' ID_USERS gets a column name only when inserting (IdLagerBuchungKopf = 0), and
         ' DATUM_ANDERUNG only when updating. In the other case that pair carries an empty column
         ' name.
-        C_Layout.ExecuteFormatSQL("LAGERBUCHUNG_KOPF", "ID", IdLagerBuchungKopf, _
+        LanviVo.C_Layout.ExecuteFormatSQL("LAGERBUCHUNG_KOPF", "ID", IdLagerBuchungKopf, _
                                   {{"ID_T_LAGER", IdT_Lager}, _
                                    {"ID_ACL", IdAcl}, _
                                    {"DATUM_BUCHUNG", ucdDatum}, _

@@ -476,4 +476,8 @@ Partial Public Class F_StehProtokol
 
         AddHandler Me.ucMap.Map_ProviderChanged, Function(ByVal map As GMap.NET.MapProviders.GMapProvider) CalneRio.C_Map.SetUserMapProvider(map)
     End Sub
+    ''' <summary>The user's choice to show the markers' tooltips always is stored for the next map.</summary>
+    Private Sub SetMarkerTooltipMode(ByVal isAlwaysVisible As Boolean)
+        CalneRio.C_Map.SetTooltipVisibility(isAlwaysVisible)
+    End Sub
 End Class

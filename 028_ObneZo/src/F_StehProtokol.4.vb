@@ -14,6 +14,10 @@ Imports DorlaVex
 Imports GalleZa
 Imports CalneRio
 Imports WfpNGgen
+Imports DorlaVex.C_Data
+Imports LanviVo.C_Lock
+Imports LanviVo.C_Comm
+Imports LanviVo.C_Layout
 
 Partial Public Class F_StehProtokol
     Inherits RibbonForm
@@ -96,7 +100,7 @@ Partial Public Class F_StehProtokol
 
         Select Case xtcStehProtokoll.SelectedTabPage.Name
             Case xtpStehProtokollKopf.Name
-                If C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcMain) = False Then Exit Sub
 
                 ' The number must be unique within the organisation; the current ID is passed so
                 ' the record does not clash with itself.
@@ -186,7 +190,7 @@ Partial Public Class F_StehProtokol
                 Call EnableButtons(True)
 
             Case xtpStamm.Name
-                If C_Layout.RequiredCheckDX("", gcProtokol) = False Then Exit Sub
+                If LanviVo.C_Layout.RequiredCheckDX("", gcProtokol) = False Then Exit Sub
                 Call rcStehProtokol.Focus()
 
                 Dim KoordLat As String = uctGeoPositionLat.Value

@@ -15,6 +15,9 @@ Imports ObraBex
 Imports CalneRio
 Imports GalleZa
 Imports GMap.NET
+Imports LanviVo
+Imports LanviVo.C_Comm
+Imports LanviVo.C_SharedData
 
 
 Partial Public Class F_StehProtokol

@@ -252,7 +252,7 @@ Partial Public Class F_Steh_Anderung
     Private Function ShowFieldChooser() As Boolean
         ShowFieldChooser = False
         Dim strXMLFields As CalbeTra.ModuleConfig = Special_ComboTypFill()
-        Dim ObjPCtrl As F_ColumnSelect = New F_ColumnSelect
+        Dim ObjPCtrl As CalneRio.F_ColumnSelect = New CalneRio.F_ColumnSelect
         Dim bolRes As Boolean = ObjPCtrl.Run("STEH", arlUnlockFileds, strXMLFields,
                                              C_Loc.MeldungText("IN-SH-01"), C_Loc.MeldungText("IN-AD-05"))
         ' Fields are unlocked only when the user confirms the chooser; cancelling leaves the form

@@ -3,5 +3,5 @@ using System;
 
 namespace DevExpress.Spreadsheet
 {
-    public enum DocumentFormat { Undefined, Xlsx, Xls, Csv, Text }
+    public enum DocumentFormat { Undefined, Xlsx, Xls, Csv, Text, OpenXml }
 }

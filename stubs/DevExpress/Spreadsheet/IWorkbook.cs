@@ -7,5 +7,8 @@ namespace DevExpress.Spreadsheet
     {
         WorksheetCollection Worksheets { get; }
         void SaveDocument(string fileName, DocumentFormat format);
+        void SaveDocument(System.IO.Stream stream, DocumentFormat format);
+        void LoadDocument(byte[] buffer, DocumentFormat format);
+        void LoadDocument(System.IO.Stream stream, DocumentFormat format);
     }
 }

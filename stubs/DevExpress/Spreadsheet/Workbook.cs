@@ -14,5 +14,28 @@ namespace DevExpress.Spreadsheet
         {
             File.WriteAllLines(fileName, Worksheets.SelectMany(s => s.Cells.Select(r => string.Join(format == DocumentFormat.Csv ? ";" : "\t", r))));
         }
+        /// <summary>Writes the rows as SaveDocument(fileName) does, into the stream (left open).</summary>
+        public void SaveDocument(Stream stream, DocumentFormat format)
+        {
+            var w = new StreamWriter(stream, new System.Text.UTF8Encoding(false));
+            foreach (var r in Worksheets.SelectMany(s => s.Cells)) w.WriteLine(string.Join(format == DocumentFormat.Csv ? ";" : "\t", r));
+            w.Flush();
+        }
+        /// <summary>Reads rows as SaveDocument writes them (lines, cells split at tabs, or at ';' for Csv) into one sheet.</summary>
+        public void LoadDocument(Stream stream, DocumentFormat format)
+        {
+            var sheet = new Worksheet();
+            using (var r = new StreamReader(stream, System.Text.Encoding.UTF8, true, 1024, true))
+            {
+                string line;
+                while ((line = r.ReadLine()) != null) sheet.Cells.Add(line.Split(format == DocumentFormat.Csv ? ';' : '\t').ToList());
+            }
+            Worksheets.Clear();
+            Worksheets.Add(sheet);
+        }
+        public void LoadDocument(byte[] buffer, DocumentFormat format)
+        {
+            using (var ms = new MemoryStream(buffer ?? new byte[0])) LoadDocument(ms, format);
+        }
     }
 }

@@ -11,6 +11,8 @@ namespace DevExpress.XtraSpreadsheet
     public class SpreadsheetControl : Control, ISpreadsheetControl, ISpreadsheetCommandFactoryService
     {
         public IWorkbook Document { get; } = new Workbook();
+        /// <summary>The bar manager or ribbon whose menus the control uses (kept).</summary>
+        public object MenuManager { get; set; }
         readonly Dictionary<Type, object> services = new Dictionary<Type, object>();
         /// <summary>The control's services; the command factory is the control itself until replaced.</summary>
         public new object GetService(Type serviceType)

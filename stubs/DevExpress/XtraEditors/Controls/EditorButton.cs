@@ -11,14 +11,19 @@ namespace DevExpress.XtraEditors.Controls
         public EditorButton() { }
         public EditorButton(ButtonPredefines kind) { Kind = kind; }
         public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft, DevExpress.XtraEditors.ImageLocation imageLocation, Image image, DevExpress.Utils.KeyShortcut shortcut, DevExpress.Utils.AppearanceObject appearance, string toolTip, object tag, DevExpress.Utils.SuperToolTip superTip, bool enableImageTransparency)
-        { Kind = kind; Caption = caption; Enabled = enabled; Visible = visible; Tag = tag; }
+        { Kind = kind; Caption = caption; Width = width; Enabled = enabled; Visible = visible; ToolTip = toolTip; Tag = tag; }
         public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft, EditorButtonImageOptions imageOptions, DevExpress.Utils.KeyShortcut shortcut, DevExpress.Utils.AppearanceObject appearance, DevExpress.Utils.AppearanceObject appearanceHovered, DevExpress.Utils.AppearanceObject appearancePressed, DevExpress.Utils.AppearanceObject appearanceDisabled, string toolTip, object tag, DevExpress.Utils.SuperToolTip superTip, DevExpress.Utils.ToolTipAnchor toolTipAnchor)
-        { Kind = kind; Caption = caption; Enabled = enabled; Visible = visible; Tag = tag; ImageOptions = imageOptions; }
+        { Kind = kind; Caption = caption; Width = width; Enabled = enabled; Visible = visible; ToolTip = toolTip; Tag = tag; ImageOptions = imageOptions; }
         public EditorButtonImageOptions ImageOptions { get; set; }
         public ButtonPredefines Kind { get; set; }
         public string Caption { get; set; }
         public bool Enabled { get; set; } = true;
         public bool Visible { get; set; } = true;
         public object Tag { get; set; }
+        public string ToolTip { get; set; }
+        /// <summary>The button's width in pixels; -1 sizes it to its content.</summary>
+        public int Width { get; set; } = -1;
+        /// <summary>Whether Enter or a double click in the editor acts as a click on this button.</summary>
+        public bool IsDefaultButton { get; set; }
     }
 }

@@ -1,7 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.GalleryChangeStyleItem.
 namespace DevExpress.XtraSpreadsheet.UI
 {
-    public class GalleryChangeStyleItem : DevExpress.XtraBars.RibbonGalleryBarItem
+    public class GalleryChangeStyleItem : SpreadsheetCommandBarGalleryItem
     {
     }
 }

@@ -1,7 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraSpreadsheet.UI.GalleryFormatAsTableItem.
 namespace DevExpress.XtraSpreadsheet.UI
 {
-    public class GalleryFormatAsTableItem : DevExpress.XtraBars.BarButtonItem
+    public class GalleryFormatAsTableItem : SpreadsheetCommandBarButtonGalleryDropDownItem
     {
     }
 }

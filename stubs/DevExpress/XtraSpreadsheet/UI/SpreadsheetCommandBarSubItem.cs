@@ -4,5 +4,6 @@ namespace DevExpress.XtraSpreadsheet.UI
     public class SpreadsheetCommandBarSubItem : DevExpress.XtraBars.BarSubItem
     {
         public string CommandName { get; set; } = "";
+        public string ButtonGroupTag { get; set; } = "";
     }
 }

@@ -175,5 +175,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Conditional formats are not drawn by the stand-in: the lists keep what is added.</summary>
         public List<object> FormatConditions { get; } = new List<object>();
         public List<object> FormatRules { get; } = new List<object>();
+        /// <summary>Whether detail views opened from this view take its settings (kept; the stand-in opens no detail views).</summary>
+        public bool SynchronizeClones { get; set; } = true;
+        readonly HashSet<int> expandedMasterRows = new HashSet<int>();
+        /// <summary>Keeps whether a master row is expanded; the stand-in draws no detail views under it.</summary>
+        public void SetMasterRowExpanded(int rowHandle, bool expand) { if (expand) expandedMasterRows.Add(rowHandle); else expandedMasterRows.Remove(rowHandle); }
+        public bool GetMasterRowExpanded(int rowHandle) { return expandedMasterRows.Contains(rowHandle); }
     }
 }
