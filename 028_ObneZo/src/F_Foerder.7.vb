@@ -10,6 +10,7 @@ Imports DevExpress.XtraLayout.Customization
 Imports LanviVo
 Imports MidetorNGgen
 Imports CalneRio
+Imports LanviVo.C_Comm
 
 Partial Public Class F_Foerder
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -4,6 +4,9 @@ Imports ObraBex
 Imports DorlaVex
 Imports WfpLocCore
 Imports CalneRio
+Imports LanviVo.C_Position
+Imports JalviVia.C_Layout
+Imports CalneRio.C_Menu
 
 Partial Public Class F_Lager_Kopf
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -22,6 +22,7 @@ namespace DevExpress.XtraEditors
             CancelEventArgs e = new CancelEventArgs();
             QueryPopUp?.Invoke(this, e);
             if (e.Cancel) return;
+            Properties.RaiseBeforePopup(this);
             IsPopupOpen = true;
             Popup?.Invoke(this, EventArgs.Empty);
         }
@@ -32,13 +33,17 @@ namespace DevExpress.XtraEditors
             CloseUpEventArgs e = new CloseUpEventArgs(EditValue, true);
             CloseUp?.Invoke(this, e);
             if (e.AcceptValue) EditValue = e.Value;
-            Closed?.Invoke(this, new ClosedEventArgs(PopupCloseMode.Normal));
+            var ce = new ClosedEventArgs(PopupCloseMode.Normal);
+            Closed?.Invoke(this, ce);
+            Properties.RaiseClosed(this, ce);
         }
         public void CancelPopup()
         {
             if (!IsPopupOpen) return;
             IsPopupOpen = false;
-            Closed?.Invoke(this, new ClosedEventArgs(PopupCloseMode.Cancel));
+            var ce = new ClosedEventArgs(PopupCloseMode.Cancel);
+            Closed?.Invoke(this, ce);
+            Properties.RaiseClosed(this, ce);
         }
     }
 }

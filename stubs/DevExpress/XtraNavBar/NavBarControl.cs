@@ -15,6 +15,7 @@ namespace DevExpress.XtraNavBar
         public NavBarDragDrop DragDropFlags { get; set; }
         public bool HideGroupCaptions { get; set; }
         public int NavigationPaneGroupClientHeight { get; set; }
+        public int NavigationPaneMaxVisibleGroups { get; set; } = -1;
         public bool StoreDefaultPaintStyleName { get; set; }
         /// <summary>Layout information; the stand-in draws no links, so there is nothing to scroll.</summary>
         public DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo GetViewInfo() { return new DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo(); }

@@ -128,6 +128,16 @@ namespace DevExpress.XtraTreeList
             if (focusedNode == null) FocusedNode = node;
             return node;
         }
+        /// <summary>Adds a node as AppendNode(nodeData, parentNode) and gives it the tag.</summary>
+        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, object tag) { var n = AppendNode(nodeData, parentNode); n.Tag = tag; return n; }
+        /// <summary>Adds a node as AppendNode(nodeData, parentNode) with the check state.</summary>
+        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, CheckState checkState) { var n = AppendNode(nodeData, parentNode); n.CheckState = checkState; return n; }
+        /// <summary>The nodes that match, depth first.</summary>
+        public TreeListNode[] FindNodes(Predicate<TreeListNode> match) { return AllNodes().Where(n => match(n)).ToArray(); }
+        /// <summary>Focuses the node, expanding the nodes above it.</summary>
+        public void SetFocusedNode(TreeListNode node) { for (var p = node?.ParentNode; p != null; p = p.ParentNode) p.Expanded = true; FocusedNode = node; }
+        /// <summary>When the nodes' expand buttons show (kept; the tree shows them always).</summary>
+        public ShowButtonModeEnum ShowButtonMode { get; set; }
         /// <summary>Adds a node under the node with the id parentNodeId (-1: at the root).</summary>
         public TreeListNode AppendNode(object nodeData, int parentNodeId) { return AppendNode(nodeData, FindNodeByID(parentNodeId)); }
 

@@ -5,5 +5,6 @@ namespace DevExpress.XtraTreeList
     {
         public FilterMode FilterMode { get; set; }
         public bool AllowFilterEditor { get; set; } = true;
+        public bool ExpandNodesOnFiltering { get; set; }
     }
 }

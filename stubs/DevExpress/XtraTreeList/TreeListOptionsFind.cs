@@ -9,5 +9,7 @@ namespace DevExpress.XtraTreeList
         public bool ShowClearButton { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
         public bool ShowFindButton { get; set; } = true;
+        public bool AllowIncrementalSearch { get; set; }
+        public DevExpress.Data.Filtering.FilterCondition Condition { get; set; }
     }
 }

@@ -11,5 +11,11 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Controls.ResizeMode PopupResizeMode { get; set; }
         public DevExpress.XtraEditors.Controls.PopupBorderStyles PopupBorderStyle { get; set; }
         public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
+        /// <summary>Raised by an editor of these settings before its drop-down opens.</summary>
+        public event EventHandler BeforePopup;
+        /// <summary>Raised by an editor of these settings after its drop-down closed.</summary>
+        public event DevExpress.XtraEditors.Controls.ClosedEventHandler Closed;
+        internal void RaiseBeforePopup(object editor) { BeforePopup?.Invoke(editor, EventArgs.Empty); }
+        internal void RaiseClosed(object editor, DevExpress.XtraEditors.Controls.ClosedEventArgs e) { Closed?.Invoke(editor, e); }
     }
 }

@@ -12,6 +12,8 @@ namespace DevExpress.XtraGrid.Localization
         MenuGroupPanelShow, MenuGroupPanelHide, MenuColumnRemoveColumn, MenuColumnShowColumn,
         MenuColumnGroupBox, GridGroupPanelText, MenuColumnBestFitAllColumns, MenuColumnFormatCondition, FindPanelClearButtonToolTip_SearchClear,
         MenuColumnClearFilter, MenuColumnSortGroup, PopupFilterClear, PopupFilterCustom, PopupFilterEmpty, PopupFilterNonEmpty,
-        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting
+        MenuFooterAverage, MenuFooterCount, MenuFooterMax, MenuFooterMin, MenuColumnClearAllSorting,
+        MenuColumnShowCustomizationForm, MenuFooterSumCustomization, MenuColumnShowGroupedColumns, MenuColumnHide,
+        MenuColumnIncludeAllGroupSummary
     }
 }

@@ -8,6 +8,6 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public enum DrawFocusRectStyle
     {
-        None, CellFocus, RowFocus, RowFullFocus
+        None, CellFocus, RowFocus, RowFullFocus, Default
     }
 }

@@ -1,0 +1,5 @@
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.PopupWidthMode.
+namespace DevExpress.XtraEditors
+{
+    public enum PopupWidthMode { Default, ContentWidth, UseEditorWidth }
+}
