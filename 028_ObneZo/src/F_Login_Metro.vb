@@ -11,6 +11,7 @@ Imports WfpLocCore
 Imports CyvaTra
 Imports CalneRio.My
 Imports DevExpress.LookAndFeel
+Imports CyvaTra.C_XML
 
 Public Class F_Login_Metro
 
@@ -150,9 +151,7 @@ Public Class F_Login_Metro
         End If
 
         bo = False
-        With C_Data
-            dt = .Table("wfp_USERS_SEL", .ParBindID("ID_USERS", lueUserName.EditValue))
-        End With
+        dt = C_Data.Table("wfp_USERS_SEL", C_Data.ParBindID("ID_USERS", lueUserName.EditValue))
 
         If txtPassword.Enabled AndAlso dt.Rows.Count = 1 Then
             bo = C_Password.PasswordUni(txtPassword.Text)

@@ -9,6 +9,10 @@ namespace DevExpress.XtraWaitForm {
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject AppearanceDescription { get; } = new DevExpress.Utils.AppearanceObject();
         public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        /// <summary>The kind of wait animation (kept; the panel draws no animation).</summary>
+        public DevExpress.Utils.Animation.WaitingAnimatorType WaitAnimationType { get; set; } = DevExpress.Utils.Animation.WaitingAnimatorType.Dots;
+        public DevExpress.Utils.Animation.LineAnimationElementType LineAnimationElementType { get; set; }
+        public int RingAnimationDiameter { get; set; } = 30;
         protected override void OnPaint(System.Windows.Forms.PaintEventArgs e) {
             base.OnPaint(e);
             System.Windows.Forms.TextRenderer.DrawText(e.Graphics, caption + System.Environment.NewLine + description, Font, ClientRectangle, ForeColor, System.Windows.Forms.TextFormatFlags.VerticalCenter | System.Windows.Forms.TextFormatFlags.WordBreak);

@@ -74,6 +74,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>The list the view shows: a table's default view, else the grid's DataSource.</summary>
         public object DataSource { get { var ds = GridControl == null ? null : GridControl.DataSource; var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
+        /// <summary>The row object of the focused row (a DataRowView for a DataTable source), or null.</summary>
+        public object GetFocusedRow() { return GetRow(FocusedRowHandle); }
         public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }
         public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }

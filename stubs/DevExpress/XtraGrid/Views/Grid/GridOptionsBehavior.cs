@@ -4,6 +4,8 @@ namespace DevExpress.XtraGrid.Views.Grid
     public class GridOptionsBehavior
     {
         public bool FocusLeaveOnTab { get; set; }
+        /// <summary>Whether an edited row moves to its sorted place at once (kept).</summary>
+        public bool ImmediateUpdateRowPosition { get; set; } = true;
         public bool AllowIncrementalSearch { get; set; }
         public bool Editable { get; set; } = true;
         public DevExpress.Utils.DefaultBoolean AllowFixedGroups { get; set; }
