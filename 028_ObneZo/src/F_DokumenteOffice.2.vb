@@ -12,6 +12,7 @@ Imports MidetorLocCore.C_Loc
 Imports CalneRio.C_FormAction
 Imports JaldeRio.C_GenGlDev
 Imports JaldeRio.C_GenGlWinDX
+Imports CalneRio
 
 Partial Public Class F_DokumenteOffice
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

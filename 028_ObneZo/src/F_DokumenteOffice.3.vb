@@ -13,7 +13,7 @@ Imports CalneRio
 Partial Public Class F_DokumenteOffice
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub RefreshGrid(ByVal SelID As Integer)
+    Private Sub RefreshGrid(Optional ByVal SelID As Integer = 0)
         Dim strTage As String = ""
         Dim strSQLWhere As String = ""
         Dim strTagName As String

@@ -30,6 +30,7 @@ Imports ZenroRa
 Imports MidetorLocCore
 Imports CalneRio
 Imports MidetorNGrep
+Imports CylaRa
 
 Partial Public Class F_FBW_Betriebswerk
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -23,6 +23,7 @@ Imports MidetorLocCore
 Imports CalneRio
 Imports JaldeRio
 Imports MidetorNGrep
+Imports CylaRa
 Partial Public Class F_FBW_Betriebswerk
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -292,7 +292,7 @@ Partial Public Class F_Foerder
 	''' question. No row, an INFO row or an unknown type lets the action go on. Only the first row
 	''' is read.
 	''' </summary>
-	Private Function runCustProc(pTab As String, pButton As String, pIdItem As Integer) As Boolean
+	Private Function runCustProc(pTab As String, pButton As String, Optional pIdItem As Integer = 0) As Boolean
 		runCustProc = True
 
 		Dim strProcedureName As String

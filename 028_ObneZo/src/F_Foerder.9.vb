@@ -9,6 +9,7 @@ Imports JalviVia
 Imports DorlaVex
 Imports MidetorNGrep
 Imports Markdig.Extensions
+Imports CylaRa
 
 Partial Public Class F_Foerder
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm

@@ -237,7 +237,7 @@ Partial Public Class F_Lager_Zert
             End Select
             C_Data.ExecuteSQL(sql)
         Catch ex As Exception
-            ucMssgBox(ex.Message, ucMssgBoxTyp.Critical, "", "")
+            C_MssgBox.ucMssgBox(ex.Message, ucMssgBoxTyp.Critical, "", "")
             Exit Sub
         End Try
         Dim id As Integer = 0
