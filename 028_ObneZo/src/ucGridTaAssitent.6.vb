@@ -40,7 +40,7 @@ Partial Public Class ucGridTaAssitent
             ' in GUID_GROUPING.
             If dtTA.Rows(iRow).Item("GRUPPIERUNG").ToString <> "" Then
                 'ist in Liste
-                Dim strGru As String = Trim(Left(dtTA.Rows(iRow).Item("GRUPPIERUNG").ToString, 2))
+                Dim strGru As String = Trim(Strings.Left(dtTA.Rows(iRow).Item("GRUPPIERUNG").ToString, 2))
                 Dim strValue As String = Nothing
                 If dictGuid.TryGetValue(strGru, strValue) Then
                     gridGuid = strValue
