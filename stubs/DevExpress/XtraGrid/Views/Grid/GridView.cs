@@ -181,5 +181,16 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Keeps whether a master row is expanded; the stand-in draws no detail views under it.</summary>
         public void SetMasterRowExpanded(int rowHandle, bool expand) { if (expand) expandedMasterRows.Add(rowHandle); else expandedMasterRows.Remove(rowHandle); }
         public bool GetMasterRowExpanded(int rowHandle) { return expandedMasterRows.Contains(rowHandle); }
+        /// <summary>The column chooser: a window listing the columns; checking one shows it, unchecking hides it.</summary>
+        public void ShowCustomization()
+        {
+            var f = new System.Windows.Forms.Form { Text = "Customization", Width = 240, Height = 320, ShowInTaskbar = false };
+            var list = new System.Windows.Forms.CheckedListBox { Dock = System.Windows.Forms.DockStyle.Fill, CheckOnClick = true };
+            var cols = Columns.Cast<GridColumn>().ToList();
+            foreach (var c in cols) list.Items.Add(string.IsNullOrEmpty(c.Caption) ? c.FieldName : c.Caption, c.Visible);
+            list.ItemCheck += (s, e) => cols[e.Index].Visible = e.NewValue == System.Windows.Forms.CheckState.Checked;
+            f.Controls.Add(list);
+            f.Show();
+        }
     }
 }

@@ -42,7 +42,23 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public event EventHandler<DevExpress.Utils.LayoutUpgradeEventArgs> LayoutUpgrade;
 
         public void SaveLayoutToStream(Stream stream) { new XDocument(new XElement("WidgetView")).Save(stream); }
-        public void RestoreLayoutFromStream(Stream stream) { XDocument.Load(stream); }
+        /// <summary>As SaveLayoutToStream(stream); the flag (whether to save all settings) changes nothing in the small layout.</summary>
+        public void SaveLayoutToStream(Stream stream, bool saveAll) { SaveLayoutToStream(stream); }
+        /// <summary>Settings of the free layout mode (kept).</summary>
+        public FreeLayoutProperties FreeLayoutProperties { get; } = new FreeLayoutProperties();
+        public Orientation Orientation { get; set; }
+        /// <summary>The active document (kept), or null.</summary>
+        public BaseDocument ActiveDocument { get; set; }
+        int animationUpdates;
+        /// <summary>Counts nested update blocks; the stand-in draws no animations.</summary>
+        public void BeginUpdateAnimation() { animationUpdates++; }
+        public void EndUpdateAnimation() { if (animationUpdates > 0) animationUpdates--; }
+        public bool IsInitializing { get; private set; }
+        /// <summary>True while RestoreLayoutFromStream runs.</summary>
+        public bool IsLoading { get; private set; }
+        /// <summary>Lays the documents out again (the stand-in's panel lays itself out).</summary>
+        public void LayoutChanged() { }
+        public void RestoreLayoutFromStream(Stream stream) { IsLoading = true; try { XDocument.Load(stream); } finally { IsLoading = false; } }
 
         internal override void Build(Control container)
         {
