@@ -33,5 +33,13 @@ namespace DevExpress.Utils
         public FontStyle FontStyleDelta { get; set; }
         public AppearanceOptions Options { get; } = new AppearanceOptions();
         public TextOptions TextOptions { get; } = new TextOptions();
+        /// <summary>Draws the text in the bounds with this appearance's font and fore color, on the Graphics of the cache
+        /// (a GraphicsCache, or a Graphics itself).</summary>
+        public void DrawString(object cache, string text, Rectangle bounds)
+        {
+            var g = cache as Graphics ?? cache?.GetType().GetProperty("Graphics")?.GetValue(cache) as Graphics;
+            if (g == null) return;
+            TextRenderer.DrawText(g, text, Font, bounds, ForeColor.IsEmpty ? SystemColors.ControlText : ForeColor, TextFormatFlags.WordBreak);
+        }
     }
 }
