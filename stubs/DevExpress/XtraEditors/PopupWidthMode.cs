@@ -2,4 +2,5 @@
 namespace DevExpress.XtraEditors
 {
     public enum PopupWidthMode { Default, UseEditorWidth, ContentWidth }
+    public enum PopupWidthMode { Default, ContentWidth, UseEditorWidth }
 }

@@ -2,4 +2,5 @@
 namespace DevExpress.XtraTreeList
 {
     public enum ShowButtonModeEnum { Default, ShowAlways, ShowForFocusedRow, ShowForFocusedCell, ShowOnlyInEditor }
+    public enum ShowButtonModeEnum { Default, ShowAlways, ShowForFocusedCell, ShowForFocusedRow, ShowForFocusedNode, ShowOnlyInEditor }
 }
