@@ -12,7 +12,6 @@ Imports CyvaTra
 Imports CyvaTra.C_XML
 Imports CalneRio.My
 Imports DevExpress.LookAndFeel
-Imports CyvaTra.C_XML
 
 Public Class F_Login_Metro
 
@@ -155,7 +154,6 @@ Public Class F_Login_Metro
         With New C_Data
             dt = .Table("wfp_USERS_SEL", .ParBindID("ID_USERS", lueUserName.EditValue))
         End With
-        dt = C_Data.Table("wfp_USERS_SEL", C_Data.ParBindID("ID_USERS", lueUserName.EditValue))
 
         If txtPassword.Enabled AndAlso dt.Rows.Count = 1 Then
             bo = C_Password.PasswordUni(txtPassword.Text)

@@ -3,6 +3,5 @@ using System;
 
 namespace DevExpress.Spreadsheet
 {
-    public enum DocumentFormat { Undefined, Xlsx, Xls, Csv, Text, Xlsm }
-    public enum DocumentFormat { Undefined, Xlsx, Xls, Csv, Text, OpenXml }
+    public enum DocumentFormat { Undefined, Xlsx, Xls, Csv, Text, Xlsm, OpenXml }
 }

@@ -53,13 +53,6 @@ namespace DevExpress.Utils
             f |= TextOptions.VAlignment == VertAlignment.Center ? TextFormatFlags.VerticalCenter : TextOptions.VAlignment == VertAlignment.Bottom ? TextFormatFlags.Bottom : TextFormatFlags.Top;
             if (TextOptions.WordWrap == WordWrap.Wrap) f |= TextFormatFlags.WordBreak;
             TextRenderer.DrawText(g, text, Font, bounds, GetForeColor(), f);
-        /// <summary>Draws the text in the bounds with this appearance's font and fore color, on the Graphics of the cache
-        /// (a GraphicsCache, or a Graphics itself).</summary>
-        public void DrawString(object cache, string text, Rectangle bounds)
-        {
-            var g = cache as Graphics ?? cache?.GetType().GetProperty("Graphics")?.GetValue(cache) as Graphics;
-            if (g == null) return;
-            TextRenderer.DrawText(g, text, Font, bounds, ForeColor.IsEmpty ? SystemColors.ControlText : ForeColor, TextFormatFlags.WordBreak);
         }
     }
 }

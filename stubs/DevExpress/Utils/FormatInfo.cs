@@ -23,6 +23,5 @@ namespace DevExpress.Utils
             return val.ToString();
         }
         /// <summary>A custom formatter (kept; used for FormatType.Custom).</summary>
-        public IFormatProvider Format { get; set; }
     }
 }

@@ -25,6 +25,5 @@ namespace DevExpress.XtraBars
         public void BeginInit() { }
         public void EndInit() { }
         /// <summary>The skin of the bars (kept, not drawn).</summary>
-        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
     }
 }

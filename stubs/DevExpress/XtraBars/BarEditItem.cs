@@ -21,7 +21,6 @@ namespace DevExpress.XtraBars
         /// <summary>Layout settings of the item's caption and editor (kept, not drawn).</summary>
         public DevExpress.Utils.HorzAlignment CaptionAlignment { get; set; }
         public int EditHeight { get; set; }
-        public DevExpress.Utils.HorzAlignment CaptionAlignment { get; set; }
         public int CaptionToEditorIndent { get; set; }
     }
 }

@@ -5,7 +5,7 @@ using DevExpress.Utils;
 
 namespace DevExpress.XtraBars
 {
-    public class BarItem : BarButtonItemLink
+    public class BarItem : BarItemLink
     {
         private ToolStripItem _strip;
         public string Caption { get => Strip.Text; set => Strip.Text = value; }

@@ -26,8 +26,6 @@ namespace DevExpress.XtraEditors
         public object GetSelectedDataRow() { return properties.GetRowByKeyValue(editValue); }
         /// <summary>The named field of the current value's DataSource row, or null.</summary>
         public object GetColumnValue(string fieldName) { var row = GetSelectedDataRow(); return row == null ? null : RepositoryItemLookUpEditBase.Member(row, fieldName); }
-        /// <summary>Shows the value's display text again, looked up in the current DataSource.</summary>
-        public void RefreshEditValue() { Text = properties.GetDisplayText(editValue); }
         /// <summary>Opens the drop-down: the stand-in shows no list; the settings' BeforePopup is raised.</summary>
         public void ShowPopup() { properties.RaiseBeforePopup(this); }
     }

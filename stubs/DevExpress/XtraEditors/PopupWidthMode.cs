@@ -2,5 +2,4 @@
 namespace DevExpress.XtraEditors
 {
     public enum PopupWidthMode { Default, UseEditorWidth, ContentWidth }
-    public enum PopupWidthMode { Default, ContentWidth, UseEditorWidth }
 }

@@ -156,14 +156,8 @@ namespace DevExpress.XtraTreeList
         public TreeListNode[] FindNodes(Predicate<TreeListNode> match) { return AllNodes().Where(n => match(n)).ToArray(); }
         /// <summary>Focuses the node, expanding the nodes above it.</summary>
         public void SetFocusedNode(TreeListNode node) { for (var p = node?.ParentNode; p != null; p = p.ParentNode) p.Expanded = true; FocusedNode = node; }
-        /// <summary>When the nodes' expand buttons show (kept; the tree shows them always).</summary>
-        public ShowButtonModeEnum ShowButtonMode { get; set; }
         /// <summary>Adds a node under the node with the id parentNodeId (-1: at the root).</summary>
         public TreeListNode AppendNode(object nodeData, int parentNodeId) { return AppendNode(nodeData, FindNodeByID(parentNodeId)); }
-        /// <summary>Adds a node as AppendNode(nodeData, parentNode) with the given check state.</summary>
-        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, CheckState checkState) { var n = AppendNode(nodeData, parentNode); n.CheckState = checkState; return n; }
-        /// <summary>Adds a node as AppendNode(nodeData, parentNode) and keeps tag in its Tag.</summary>
-        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, object tag) { var n = AppendNode(nodeData, parentNode); n.Tag = tag; return n; }
         /// <summary>The text of the find panel; kept, the tree shows all nodes.</summary>
         public string FindFilterText { get; set; } = "";
         /// <summary>Column filters are not kept by this tree, so there is none to clear.</summary>

@@ -1,8 +1,4 @@
 // Stand-in for the DevExpress library: DevExpress.XtraEditors.Container.EditorContainer.
-namespace DevExpress.XtraEditors.Container
-{
-    /// <summary>A control that hosts in-place editors (the grid); it keeps its look and feel.</summary>
-    public class EditorContainer : System.Windows.Forms.Control
 using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors.Container

@@ -26,9 +26,6 @@ namespace DevExpress.XtraEditors.Controls
         public event EventHandler Click;
         public void PerformClick() { Click?.Invoke(this, EventArgs.Empty); }
         public string ToolTip { get; set; }
-        /// <summary>The button's width in pixels; -1 sizes it to its content.</summary>
-        public int Width { get; set; } = -1;
         /// <summary>Whether Enter or a double click in the editor acts as a click on this button.</summary>
-        public bool IsDefaultButton { get; set; }
     }
 }

@@ -31,17 +31,6 @@ namespace DevExpress.XtraEditors.Repository
                     Columns.Add(new LookUpColumnInfo(p.Name, p.Name));
                 break;
             }
-        public DevExpress.XtraEditors.PopupWidthMode PopupWidthMode { get; set; }
-        /// <summary>The drop-down's width in pixels (0: as wide as PopupWidthMode says).</summary>
-        public int PopupWidth { get; set; }
-        /// <summary>Replaces the columns by one column a field of the DataSource's rows.</summary>
-        public void PopulateColumns()
-        {
-            Columns.Clear();
-            var list = DataSource == null ? null : System.Windows.Forms.ListBindingHelper.GetList(DataSource) as System.Collections.IList;
-            if (list == null) return;
-            foreach (System.ComponentModel.PropertyDescriptor p in System.Windows.Forms.ListBindingHelper.GetListItemProperties(list))
-                Columns.Add(new LookUpColumnInfo(p.Name, p.DisplayName));
         }
     }
 }

@@ -16,11 +16,6 @@ namespace DevExpress.XtraEditors.Repository
         public event DevExpress.XtraEditors.Controls.ClosedEventHandler Closed;
         internal void RaiseBeforePopup(object sender, System.ComponentModel.CancelEventArgs e) { BeforePopup?.Invoke(sender, e); }
         internal void RaiseClosed(object sender, DevExpress.XtraEditors.Controls.ClosedEventArgs e) { Closed?.Invoke(sender, e); }
-        /// <summary>Raised by an editor of these settings before its drop-down opens.</summary>
-        public event EventHandler BeforePopup;
-        /// <summary>Raised by an editor of these settings after its drop-down closed.</summary>
-        public event DevExpress.XtraEditors.Controls.ClosedEventHandler Closed;
-        internal void RaiseBeforePopup(object editor) { BeforePopup?.Invoke(editor, EventArgs.Empty); }
-        internal void RaiseClosed(object editor, DevExpress.XtraEditors.Controls.ClosedEventArgs e) { Closed?.Invoke(editor, e); }
+        internal void RaiseBeforePopup(object editor) { BeforePopup?.Invoke(editor, new System.ComponentModel.CancelEventArgs()); }
     }
 }

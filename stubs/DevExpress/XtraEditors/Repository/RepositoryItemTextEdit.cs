@@ -26,9 +26,8 @@ namespace DevExpress.XtraEditors.Repository
             get => _passwordChar;
             set { _passwordChar = value; if (OwnerEdit is TextBox t) t.PasswordChar = value; }
         }
-        public bool AllowNullInput { get; set; } = true;
-        public bool ValidateOnEnterKey { get; set; }
         public DevExpress.Utils.DefaultBoolean AllowNullInput { get; set; } = DevExpress.Utils.DefaultBoolean.Default;
+        public bool ValidateOnEnterKey { get; set; }
         private ScrollBars _scrollBars;
         /// <summary>Passed on to the owning text box.</summary>
         public virtual ScrollBars ScrollBars

@@ -109,7 +109,6 @@ namespace DevExpress.XtraGrid.Columns
         public System.Drawing.StringAlignment ImageAlignment { get; set; }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         /// <summary>An unbound column's type and expression (kept; the stand-in computes no expression).</summary>
-        public Type UnboundDataType { get; set; } = typeof(void);
         public DevExpress.Data.UnboundColumnType UnboundType { get; set; }
         public string UnboundExpression { get; set; } = "";
         public bool ShowUnboundExpressionMenu { get; set; }

@@ -27,7 +27,5 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool ShowIndicator { get; set; } = true;
         /// <summary>Merging of equal neighbouring cells is drawing, which the stand-in leaves out; the setting is kept.</summary>
         public bool AllowCellMerge { get; set; }
-        public bool AllowCellMerge { get; set; }
-        public bool ShowGroupedColumns { get; set; }
     }
 }

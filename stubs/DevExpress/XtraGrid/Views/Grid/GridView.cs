@@ -192,7 +192,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool SynchronizeClones { get; set; } = true;
         readonly HashSet<int> expandedMasterRows = new HashSet<int>();
         /// <summary>Keeps whether a master row is expanded; the stand-in draws no detail views under it.</summary>
-        public void SetMasterRowExpanded(int rowHandle, bool expand) { if (expand) expandedMasterRows.Add(rowHandle); else expandedMasterRows.Remove(rowHandle); }
         public bool GetMasterRowExpanded(int rowHandle) { return expandedMasterRows.Contains(rowHandle); }
         /// <summary>The column chooser: a window listing the columns; checking one shows it, unchecking hides it.</summary>
         public void ShowCustomization()

@@ -7,8 +7,6 @@ using System.Windows.Forms;
 namespace DevExpress.XtraGrid.Views.Grid
 {
     public class GridViewAppearances : System.Collections.Generic.IEnumerable<DevExpress.Utils.AppearanceObject>
-    /// <summary>The view's appearances; enumerating gives each of them.</summary>
-    public class GridViewAppearances : System.Collections.IEnumerable
     {
         public DevExpress.Utils.AppearanceObject Row { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject HeaderPanel { get; } = new DevExpress.Utils.AppearanceObject();
@@ -16,10 +14,5 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>The appearances, for a loop over all of them.</summary>
         public System.Collections.Generic.IEnumerator<DevExpress.Utils.AppearanceObject> GetEnumerator() { yield return Row; yield return HeaderPanel; yield return FocusedRow; }
         System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return GetEnumerator(); }
-        public System.Collections.IEnumerator GetEnumerator()
-        {
-            foreach (var p in GetType().GetProperties())
-                if (p.PropertyType == typeof(DevExpress.Utils.AppearanceObject)) yield return p.GetValue(this);
-        }
     }
 }
