@@ -7,10 +7,6 @@ Partial Public Class c_mdiRun
         Return CalneRio.c_mdiRun.RunF_Adr(MainForm, _ID_ADR, "")
     End Function
 
-    Shared Function RunF_Adr(ByRef MainForm As Object, ByRef _ID_ADR As Integer, ByVal Typ As String) As CalneRio.F_Adresse
-        Return CalneRio.c_mdiRun.RunF_Adr(MainForm, _ID_ADR, Typ)
-    End Function
-
     Shared Function RunF_Adr(ByRef MainForm As Object, ByRef _ID_ADR As Integer, ByVal Typ As String, ByVal Action As String) As CalneRio.F_Adresse
         Return CalneRio.c_mdiRun.RunF_Adr(MainForm, _ID_ADR, Typ, Action)
     End Function
