@@ -281,6 +281,7 @@ Public Enum ucMssgBoxTyp
     InfoOk = Info
     mssgI = Info
     Success = Info
+    MB_OK = Info
     mOkCancel = Sicher
     vbQuestion_YesNo = Sicher
     ucMssgJaNein = Sicher
