@@ -13,6 +13,7 @@ Partial Public Class ucKopfBM_edit
 
     Private Sub bbiWeiter_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiWeiter.ItemClick
         ' In a wizard the control is hosted by a form, which "Weiter" closes to go on.
+        bolWeiter = True
         CType(Me.Parent, DevExpress.XtraEditors.XtraForm).Close()
     End Sub
 

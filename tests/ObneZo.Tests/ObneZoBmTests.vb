@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' 028's time recording on a fresh stand-in database (made from db/) in a temp folder.
+''' 028's time recording and machine book header on a fresh stand-in database (made from db/) in a temp folder.
 ''' </summary>
 Public Class ObneZoBmTests
     Inherits FreshDatabaseTest
@@ -23,6 +23,46 @@ Public Class ObneZoBmTests
         Assert.Equal(1, left.Rows.Count)
         Assert.Equal(2, CInt(left.Rows(0)("ID")))
         Assert.True(File.Exists(Path.Combine(_dir, "messages.log")))
+    End Sub
+
+    <Fact>
+    Public Sub ucKopfBM_edit_NewHeader_SaveAndWeiter_WritesTheNotice()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does: the list generators' own connection
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_LIEFERART (KURZ, LANG) VALUES (N'FH', N'frei Halde')")
+        ' As the wizard does: a new header first, then its edit page in a dialog (c_BM.ShowKopf).
+        Dim id As Integer = DorlaVex.C_Data.Table("wfp_BM_KOPF_INS", New Microsoft.Data.SqlClient.SqlParameter() {
+            DorlaVex.C_Data.ParBindInt32("ID_ACL", 1), DorlaVex.C_Data.ParBindInt32("ID_USERS", 1)}).Rows(0).Item(0)
+        Dim failure As Exception = Nothing
+        Dim uc As New Global.ObneZo.ucKopfBM_edit()
+        Using f As New DevExpress.XtraEditors.XtraForm()
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.ucKopfBM_edit).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc)
+            uc.Run(id, False, True, True)
+            f.Controls.Add(uc)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Assert.True(uc.IsEditing)
+                        m("uctName").Value = "BM-7"
+                        m("uctFreiText1").Value = "Halde Nord"
+                        m("uchLieferart").ValueID = "1"
+                        m("bbiSpeichern").PerformClick()
+                        Assert.False(uc.IsEditing)
+                        Assert.True(uc.IsChanged)
+                        m("bbiWeiter").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                        f.Close()
+                    End Try
+                End Sub))
+            f.ShowDialog()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(uc.IsWeiter)
+        Dim t = DorlaVex.C_Data.Table("SELECT BM_KOPF.NAME, BM_KOPF.ID_T_LIEFERART, BM_KOPF.ID_ACL, BM_KOPF_FREE.FREITEXT1 FROM BM_KOPF LEFT JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID WHERE BM_KOPF.ID = " & id)
+        Assert.Equal("BM-7", t.Rows(0)("NAME").ToString)
+        Assert.Equal(1, CInt(t.Rows(0)("ID_T_LIEFERART")))
+        Assert.Equal(1, CInt(t.Rows(0)("ID_ACL")))
+        Assert.Equal("Halde Nord", t.Rows(0)("FREITEXT1").ToString)
     End Sub
 
 End Class

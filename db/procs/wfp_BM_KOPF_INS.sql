@@ -1,0 +1,4 @@
+-- wfp_BM_KOPF_INS @ID_ACL, @ID_USERS: a new machine book header with its empty free-fields row; returns its ID.
+INSERT INTO BM_KOPF (ID_ACL, ID_USERS, DATUM) VALUES (@ID_ACL, @ID_USERS, GETDATE());
+INSERT INTO BM_KOPF_FREE (ID_BM_KOPF) VALUES (IDENT_CURRENT('BM_KOPF'));
+SELECT IDENT_CURRENT('BM_KOPF') AS ID;
