@@ -138,7 +138,7 @@ Partial Public Class F_HAB_Anderung
         Dim boAendern As Boolean = False
         Dim mCfg As ModuleConfig = Special_ComboTypFill()
 
-        Dim myForm As New F_ColumnSelect
+        Dim myForm As New CalneRio.F_ColumnSelect
         ' The chooser receives arlUnlockFileds; fields are locked again and buttons enabled only
         ' when the user confirms.
         If myForm.Run("HAB", arlUnlockFileds, mCfg,
