@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.DeleteOneCommentItem.
+namespace DevExpress.XtraRichEdit.UI
+{
+    /// <summary>A rich-edit bar item; the stand-in's rich edit control takes no formatting command, so it only raises ItemClick.</summary>
+    public class DeleteOneCommentItem : DevExpress.XtraBars.BarButtonItem
+    {
+    }
+}

@@ -1,0 +1,7 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.DocumentTrackingRibbonPageGroup.
+namespace DevExpress.XtraRichEdit.UI
+{
+    public class DocumentTrackingRibbonPageGroup : DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    {
+    }
+}

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.NextCommentItem.
+namespace DevExpress.XtraRichEdit.UI
+{
+    /// <summary>A rich-edit bar item; the stand-in's rich edit control takes no formatting command, so it only raises ItemClick.</summary>
+    public class NextCommentItem : DevExpress.XtraBars.BarButtonItem
+    {
+    }
+}
