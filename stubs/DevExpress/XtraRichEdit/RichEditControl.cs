@@ -14,6 +14,11 @@ namespace DevExpress.XtraRichEdit
             return serviceType == typeof(DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService) ? this : base.GetService(serviceType);
         }
         public void ReplaceService<T>(T service) { services[typeof(T)] = service; }
+        /// <summary>The command of the control's command factory service.</summary>
+        public DevExpress.XtraRichEdit.Commands.RichEditCommand CreateCommand(DevExpress.XtraRichEdit.Commands.RichEditCommandId id)
+        {
+            return ((DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService)GetService(typeof(DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService))).CreateCommand(id);
+        }
         public void SaveDocument(System.IO.Stream stream, DocumentFormat format) { Document.SaveDocument(stream, format); }
         DevExpress.XtraRichEdit.Commands.RichEditCommand DevExpress.XtraRichEdit.Services.IRichEditCommandFactoryService.CreateCommand(DevExpress.XtraRichEdit.Commands.RichEditCommandId id)
         {
@@ -26,7 +31,23 @@ namespace DevExpress.XtraRichEdit
             Document.Box.Dock = DockStyle.Fill;
             Controls.Add(Document.Box);
             Document.BeforeExport = o => BeforeExport?.Invoke(this, new BeforeExportEventArgs(o));
+            Document.MergedView = () => Options.MailMerge.ViewMergedData;
+            Document.Box.KeyDown += (s, e) => { if (Options.Behavior.Paste == DocumentCapability.Disabled && (e.KeyData == (Keys.Control | Keys.V) || e.KeyData == (Keys.Shift | Keys.Insert))) e.SuppressKeyPress = true; };
+            Document.Box.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right) ShowPopupMenu(e.Location); };
         }
+        /// <summary>A right click offers cut, copy and paste; PopupMenuShowing may change the menu, an empty one is not shown.</summary>
+        void ShowPopupMenu(System.Drawing.Point location)
+        {
+            var box = Document.Box;
+            var menu = new DevExpress.XtraRichEdit.Menu.RichEditPopupMenu();
+            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Cut", (s, e) => box.Cut()) { Enabled = !box.ReadOnly && box.SelectionLength > 0 });
+            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Copy", (s, e) => box.Copy()) { Enabled = box.SelectionLength > 0 });
+            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Paste", (s, e) => box.Paste()) { Enabled = !box.ReadOnly && Options.Behavior.Paste != DocumentCapability.Disabled });
+            var args = new PopupMenuShowingEventArgs(menu);
+            PopupMenuShowing?.Invoke(this, args);
+            args.Menu?.ShowPopup(box, location);
+        }
+        public event System.EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
         public event BeforeExportEventHandler BeforeExport;
         public RichEditControlOptions Options { get; } = new RichEditControlOptions();
         public object MenuManager { get; set; }

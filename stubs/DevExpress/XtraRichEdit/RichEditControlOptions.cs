@@ -19,5 +19,9 @@ namespace DevExpress.XtraRichEdit
         public PrintingOptions Printing { get; } = new PrintingOptions();
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public DevExpress.XtraRichEdit.Export.RichEditDocumentExportOptions Export { get; } = new DevExpress.XtraRichEdit.Export.RichEditDocumentExportOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RichEditMailMergeOptions MailMerge { get; } = new RichEditMailMergeOptions();
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
+        public RichEditBehaviorOptions Behavior { get; } = new RichEditBehaviorOptions();
     }
 }

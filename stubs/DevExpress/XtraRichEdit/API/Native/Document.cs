@@ -1,5 +1,6 @@
 // Stand-in for the DevExpress library: DevExpress.XtraRichEdit.API.Native.Document.
 using System;
+using System.Linq;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
@@ -17,10 +18,71 @@ namespace DevExpress.XtraRichEdit.API.Native
         }
         public DocumentRange InsertText(DocumentPosition pos, string text)
         {
-            Box.Select(pos?.ToInt() ?? Box.TextLength, 0);
-            Box.SelectedText = text ?? "";
-            return new DocumentRange(pos?.ToInt() ?? 0, (text ?? "").Length);
+            int at = pos?.ToInt() ?? Box.TextLength;
+            Edit(at, 0, text, null);
+            return new DocumentRange(at, (text ?? "").Length);
         }
+        /// <summary>Replaces the range's text; a field's result range becomes the new text as the field's result.</summary>
+        public void Replace(DocumentRange range, string text) { Edit(range.Start, range.Length, text, range.Owner); }
+        public FieldCollection Fields { get; } = new FieldCollection();
+        internal Func<bool> MergedView;
+        /// <summary>The document's text; with merged data shown (Options.MailMerge.ViewMergedData), each merge field reads as
+        /// &lt;&lt;name&gt;&gt;. Setting it replaces the text and drops the fields.</summary>
+        public string Text
+        {
+            get
+            {
+                var text = Box.Text;
+                if (MergedView == null || !MergedView()) return text;
+                var sb = new System.Text.StringBuilder();
+                int done = 0;
+                foreach (var f in Fields.OrderBy(x => x.Start))
+                {
+                    if (f.Start < done || f.Start + f.Length > text.Length) continue;
+                    sb.Append(text, done, f.Start - done).Append("<<").Append(f.Name).Append(">>");
+                    done = f.Start + f.Length;
+                }
+                return sb.Append(text.Substring(done)).ToString();
+            }
+            set { Fields.Clear(); Edit(0, Box.TextLength, value, null); }
+        }
+        bool editing;
+        string lastText = "";
+        /// <summary>An edit through the API: fields after it move, the owner field's result becomes the text.</summary>
+        void Edit(int start, int length, string text, Field owner)
+        {
+            text = text ?? "";
+            editing = true;
+            try { Box.Select(start, length); Box.SelectedText = text; }
+            finally { editing = false; }
+            Shift(start, length, text.Length, owner);
+            if (owner != null) { owner.Start = start; owner.Length = text.Length; }
+            lastText = Box.Text;
+        }
+        /// <summary>Fields behind an edit of [start, start+oldLength) move; fields the edit cuts into are dropped.</summary>
+        void Shift(int start, int oldLength, int newLength, Field owner)
+        {
+            for (int i = Fields.Count - 1; i >= 0; i--)
+            {
+                var f = Fields[i];
+                if (f == owner) continue;
+                if (f.Start >= start + oldLength) f.Start += newLength - oldLength;
+                else if (f.Start + f.Length > start && f.Start < start + oldLength) Fields.RemoveAt(i);
+            }
+        }
+        /// <summary>A typed edit: found by comparing the text with the last one, it moves the fields the same way.</summary>
+        void OnBoxTextChanged(object sender, EventArgs e)
+        {
+            if (editing) return;
+            string now = Box.Text, was = lastText;
+            int p = 0;
+            while (p < now.Length && p < was.Length && now[p] == was[p]) p++;
+            int s = 0;
+            while (s < now.Length - p && s < was.Length - p && now[now.Length - 1 - s] == was[was.Length - 1 - s]) s++;
+            Shift(p, was.Length - p - s, now.Length - p - s, null);
+            lastText = now;
+        }
+        public Document() { Box.TextChanged += OnBoxTextChanged; }
         public DocumentRange Range { get { return new DocumentRange(0, Box.TextLength); } }
         public void LoadDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
         {
