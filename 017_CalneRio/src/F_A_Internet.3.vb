@@ -6,6 +6,7 @@ Partial Public Class F_A_Internet
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Friend WithEvents xtpWfpNetLogistik As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcWfpNLService As DevExpress.XtraEditors.GroupControl
 
     Private Sub bbiAktionPrufen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAktionPrufen.ItemClick
         Select Case DirectCast(xtcMain.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name

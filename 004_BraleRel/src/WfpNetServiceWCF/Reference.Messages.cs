@@ -12,7 +12,9 @@ namespace CalneRio.WfpNetServiceWCF {
     }
 
     [System.ServiceModel.MessageContractAttribute(WrapperName = "GetDataResponse", WrapperNamespace = "http://tempuri.org/", IsWrapped = true)]
-    public partial class GetDataResponse { }
+    public partial class GetDataResponse {
+        [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://tempuri.org/", Order = 0)] public string GetDataResult;
+    }
 
     [System.ServiceModel.MessageContractAttribute(WrapperName = "GetDataUsingDataContract", WrapperNamespace = "http://tempuri.org/", IsWrapped = true)]
     public partial class GetDataUsingDataContractRequest { }

@@ -16,6 +16,7 @@ namespace DevExpress.XtraEditors
         public bool AllowHtmlString { get; set; }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public bool LineVisible { get; set; }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         /// <summary>Raised by a click on a label whose text holds a link (&lt;href=...&gt;text&lt;/href&gt;).</summary>
         public event DevExpress.Utils.HyperlinkClickEventHandler HyperlinkClick;
         protected override void OnClick(System.EventArgs e)
