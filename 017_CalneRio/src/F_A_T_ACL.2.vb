@@ -10,6 +10,7 @@ Imports DorlaVex
 Imports WfpLocCore
 Imports DorlaVex.C_Data
 Imports JalviVia.C_Layout
+Imports LanviVo.C_Position
 Imports WfpLocCore.C_Loc
 
 Partial Public Class F_A_T_ACL
@@ -19,7 +20,7 @@ Partial Public Class F_A_T_ACL
         isReadOnly = pReadOnly    'ReadOnly Parameter nach oberen übergeben
 
         ' Must be loaded before RefreshGrid, because the relation names are built from ColString.
-        ColString = C_Loc.LoadColString()
+        ColString = C_Loc.LoadColString(0, "1990")
 
         ' Created before EnableButtons, which calls gvMem.SetValue.
         gvMem = New C_GridView_Menu(gvACLZentral)

@@ -21,6 +21,7 @@ Partial Public Class F_A_T_ACL
     Private CntOrgLevels As Integer
     Private AktOrgLevel As Integer
     Private gvMem As JalviVia.C_GridView_Menu    '26.05.2025
+    Private ReadOnly Property ACT As C_FormAction
 
     ''' <summary>
     ''' All WithEvents controls stay Nothing until InitializeComponent has run, so code that touches

@@ -267,4 +267,17 @@ Public Class CalneRioTests
         Assert.False(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
     End Sub
 
+    ' A new top-level unit's code: pairs of digits, the first set, the rest "00".
+    <Theory>
+    <InlineData("03", True)>
+    <InlineData("0300000000", True)>
+    <InlineData("00", False)>
+    <InlineData("0301", False)>
+    <InlineData("030", False)>
+    <InlineData("030000000000", False)>
+    <InlineData("0a", False)>
+    Public Sub NewCentralACL_CodeRule(code As String, ok As Boolean)
+        Assert.Equal(ok, F_A_T_ACL_NEW.IsCentralACL(code))
+    End Sub
+
 End Class

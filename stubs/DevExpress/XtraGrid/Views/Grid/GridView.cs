@@ -91,7 +91,11 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler<MasterRowCanExpandEventArgs> MasterRowExpanding;
         public event EventHandler HideCustomizationForm;
         /// <summary>Detail rows are not shown; expanding a data row raises MasterRowExpanded.</summary>
-        public void ExpandMasterRow(int rowHandle) { if (IsValidRowHandle(rowHandle)) MasterRowExpanded?.Invoke(this, new CustomMasterRowEventArgs(rowHandle, 0)); }
+        public void ExpandMasterRow(int rowHandle) { ExpandMasterRow(rowHandle, 0); }
+        /// <summary>Expanding a data row's relation (one of GetRelationCount) raises MasterRowExpanded with it.</summary>
+        public void ExpandMasterRow(int rowHandle, int relationIndex) { if (IsValidRowHandle(rowHandle) && relationIndex >= 0) MasterRowExpanded?.Invoke(this, new CustomMasterRowEventArgs(rowHandle, relationIndex)); }
+        /// <summary>The number of child relations of the row's table (a DataRowView's); 0 for other rows.</summary>
+        public int GetRelationCount(int rowHandle) { var drv = GetRow(rowHandle) as System.Data.DataRowView; return drv == null ? 0 : drv.Row.Table.ChildRelations.Count; }
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
