@@ -8,20 +8,29 @@ using System.Windows.Forms;
 using DevExpress.AIIntegration.Blazor.Chat;
 using DevExpress.AIIntegration.Blazor.Chat.WebView;
 using DevExpress.AIIntegration.WinForms.Chat;
+#if !DX_STANDIN
 using DevExpress.Blazor.Internal;
 using DevExpress.Licensing;
+#endif
 using DevExpress.Utils;
 using DevExpress.XtraEditors;
+#if DX_STANDIN
+using IAIChat = DevExpress.AIIntegration.WinForms.Chat.ChatView;
+using IChatUIWrapper = DevExpress.AIIntegration.WinForms.Chat.ChatView;
+#else
 using Microsoft.AspNetCore.Components;
 using Microsoft.AspNetCore.Components.WebView.WindowsForms;
-using Microsoft.Extensions.AI;
 using Microsoft.Extensions.DependencyInjection;
+#endif
+using Microsoft.Extensions.AI;
 
 namespace DevExpress.AIIntegration.WinForms.Chat {
+#if !DX_STANDIN
     [DXToolboxItem(true)]
     [System.Drawing.ToolboxBitmap(typeof(ToolboxIcon.ToolboxIconsRootNS), "AIChatControl.bmp")]
     [TypeConverter(typeof(AIChatControlConverter))]
     [DXLicenseWinForms]
+#endif
     public class AIChatControl : XtraUserControl, ISupportInitialize {
         static readonly object initialized = new object();
         static readonly object markdownConvert = new object();
@@ -30,20 +39,28 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
 
         bool isInitialized;
         DesignModeContent designModeContent;
+#if DX_STANDIN
+        ChatView chatView;
+        protected virtual IChatUIWrapper Chat => chatView;
+#else
         DxChatIncapsulationService incapsulationService;
         ChatBlazorWebView blazorWebView;
         RootComponent blazorChatComponent;
 
+#endif
         float? temperature;
         int? maxTokens;
         float? frequencyPenalty;
+#if !DX_STANDIN
         OptionsFileUpload optionsFileUpload;
+#endif
         string chatClientServiceKey;
         string headerText;
 
         IEnumerable<PromptSuggestion> promptSuggestions;
-        IEnumerable<AIChatResource> resources;
         IEnumerable<BlazorChatMessage> messages;
+#if !DX_STANDIN
+        IEnumerable<AIChatResource> resources;
 
         RenderFragment emptyMessageAreaTemplate;
         RenderFragment<BlazorChatMessage> messageTemplate;
@@ -53,6 +70,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
         RenderFragment<BlazorChatMessage> functionCallInfoContentTemplate;
 
         protected virtual IChatUIWrapper Chat => incapsulationService?.DxChatUI;
+#endif
 
 
         /// <summary>
@@ -149,6 +167,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
                 }
             }
         }
+#if !DX_STANDIN
         /// <summary>
         /// Serialized as content, so the designer writes the option values into the form code
         /// instead of assigning a new object. That is why this property has no setter.
@@ -175,6 +194,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             return new OptionsFileUpload();
         }
 
+#endif
         [DXDescription("DevExpress.AIIntegration.WinForms.Chat.AIChatControl,AllowResizeInput"), DefaultValue(DefaultBoolean.Default)]
         public DefaultBoolean AllowResizeInput {
             get => allowResizeInput;
@@ -263,6 +283,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             remove { Events.RemoveHandler(markdownConvert, value); }
         }
 
+#if !DX_STANDIN
         [DXDescription("DevExpress.AIIntegration.WinForms.Chat.AIChatControl,MessageSent"), DXCategory("Events")]
         public event EventHandler<AIChatControlMessageSentEventArgs> MessageSent {
             // The wrapper callback is set only when the first handler is added, and cleared in
@@ -282,6 +303,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             }
         }
 
+#endif
         [DXDescription("DevExpress.AIIntegration.WinForms.Chat.AIChatControl,ResponseReceived"), DXCategory("Events")]
         public event EventHandler<AIChatControlResponseReceivedEventArgs> ResponseReceived {
             // Same first-handler and last-handler rule as MessageSent, applied to the response
@@ -306,12 +328,14 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             }
         }
 
+#if !DX_STANDIN
         void RaiseMessageSent(MessageSentEventArgs args) {
             if(Events[messageSent] is EventHandler<AIChatControlMessageSentEventArgs> handler) {
                 handler(this, new AIChatControlMessageSentEventArgs(Chat, args.Content, args.Files, args.CancellationToken));
             }
         }
 
+#endif
         void RaiseResponseReceived(ResponseReceivedEventArgs args) {
             if(Events[responseReceived] is EventHandler<AIChatControlResponseReceivedEventArgs> handler) {
                 handler(this, new AIChatControlResponseReceivedEventArgs(args.Chat, args.Message));
@@ -322,11 +346,19 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
         /// With no MarkdownConvert handler this returns a default MarkupString. The same happens
         /// when a handler leaves HtmlText unset.
         /// </summary>
+#if DX_STANDIN
+        string RaiseMarkdownConvert(string text) {
+#else
         MarkupString RaiseMarkdownConvert(string text) {
+#endif
             if(Events[markdownConvert] is EventHandler<AIChatControlMarkdownConvertEventArgs> handler) {
                 var args = new AIChatControlMarkdownConvertEventArgs(text);
                 handler(this, args);
+#if DX_STANDIN
+                return args.HtmlText;
+#else
                 return args.HtmlText.GetValueOrDefault();
+#endif
             }
             return default;
         }
@@ -363,20 +395,29 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
         }
 
         void InitDesignModeContent() {
+#if !DX_STANDIN
             Appearance.BackColor = ChatSkinHelper.GetBackColor(LookAndFeel);
+#endif
             designModeContent = new DesignModeContent(this);
             Controls.Add(designModeContent);
         }
 
         void InitRuntimeContent() {
+#if DX_STANDIN
+            chatView = new ChatView(GetAIServiceProvider()) { Dock = DockStyle.Fill };
+            Controls.Add(chatView);
+            OnInitialized(chatView);
+#else
             blazorWebView = new ChatBlazorWebView {
                 Dock = DockStyle.Fill,
                 BackColor = ChatSkinHelper.GetBackColor(LookAndFeel),
             };
             ConfigureBlazorWebView(blazorWebView);
             Controls.Add(blazorWebView);
+#endif
         }
 
+#if !DX_STANDIN
         /// <summary>
         /// Chat reads DxChatIncapsulationService, so it stays null until the wrapper is reached
         /// through that service, which happens after OnInitialized.
@@ -402,10 +443,15 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             }, aiServiceProvider);
         }
 
+#endif
         protected virtual IServiceProvider GetAIServiceProvider() {
             // A provider given by a query handler wins. If the handler gives nothing, or gives
             // something that is not an IServiceProvider, the shared Default container is used.
+#if DX_STANDIN
+            IServiceProvider aiServiceProvider = null;
+#else
             IServiceProvider aiServiceProvider = AIExtensionsContainerDesktop.RaiseQueryIAIExtensionsContainer<object>(this, this) as IServiceProvider;
+#endif
             return aiServiceProvider ?? AIExtensionsContainerDesktop.Default;
         }
 
@@ -424,7 +470,9 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             wrapper.MaxTokens = MaxTokens;
             wrapper.AllowResizeInput = GetAllowResizeInput();
             wrapper.FileUploadEnabled = GetFileUploadEnabled();
+#if !DX_STANDIN
             wrapper.FileUploadSettings = OptionsFileUpload;
+#endif
             wrapper.ChatClientServiceKey = ChatClientServiceKey;
             wrapper.IncludeFunctionCallInfo = GetAllowIncludeFunctionCallInfo();
             wrapper.ShowHeader = GetShowHeader();
@@ -435,6 +483,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
                 wrapper.SetPromptSuggestions(promptSuggestions);
                 promptSuggestions = null;
             }
+#if !DX_STANDIN
             if(resources != null) {
                 wrapper.SetResources(resources);
                 resources = null;
@@ -463,6 +512,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
                 wrapper.SetFunctionCallInfoContentTemplate(functionCallInfoContentTemplate);
                 functionCallInfoContentTemplate = null;
             }
+#endif
             if(messages != null) {
                 wrapper.LoadMessages(messages);
                 messages = null;
@@ -470,9 +520,11 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
 
             // Callbacks are attached only when handlers already exist. A handler added while Chat
             // was null could not attach its callback, so it is attached here.
+#if !DX_STANDIN
             if(Events[messageSent] != null) {
                 wrapper.SetMessageSentCallback(RaiseMessageSent);
             }
+#endif
             if(Events[responseReceived] != null) {
                 wrapper.SetResponseReceivedCallback(RaiseResponseReceived);
             }
@@ -482,7 +534,9 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             if(ContentFormat == Blazor.Chat.ResponseContentFormat.Markdown) {
                 wrapper.SetMarkdownConvertCallback(RaiseMarkdownConvert);
             }
+#if !DX_STANDIN
             ChatSkinHelper.UpdateColors(wrapper.Colors, LookAndFeel);
+#endif
 
             // Raised last, so Initialized handlers see a chat that already holds every stored
             // setting, template and message.
@@ -498,6 +552,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
                 this.promptSuggestions = promptSuggestions;
             }
         }
+#if !DX_STANDIN
         public void SetResources(IEnumerable<AIChatResource> resources) {
             if(Chat != null) {
                 Chat.SetResources(resources);
@@ -508,13 +563,20 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             }
         }
 
+#endif
         /// <summary>
         /// Does nothing and completes at once while Chat is null. Unlike the Set methods, the
         /// message is not queued for later.
         /// </summary>
+#if DX_STANDIN
+        public async Task SendMessage(string text, ChatRole role) {
+            if(Chat == null) return;
+            await Chat.SendMessage(text, role);
+#else
         public async Task SendMessage(string text, ChatRole role, List<AIChatUploadFileInfo> files = null) {
             if(Chat == null) return;
             await Chat.SendMessage(text, role, files);
+#endif
             Chat.Update();
         }
 
@@ -559,6 +621,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
         }
 
 
+#if !DX_STANDIN
         public void SetEmptyMessageAreaTemplate(RenderFragment template) {
             if(Chat != null) {
                 Chat.SetEmptyMessageAreaTemplate(template);
@@ -615,11 +678,13 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             }
         }
 
+#endif
         /// <summary>
         /// Updates both the Blazor colors and the WinForms back color, so the web view's own
         /// background matches the skin while it loads or resizes.
         /// </summary>
         void LookAndFeelStyleChanged(object sender, EventArgs e) {
+#if !DX_STANDIN
             if(Chat != null) {
                 ChatSkinHelper.UpdateColors(Chat.Colors, LookAndFeel);
                 Chat.Update();
@@ -629,6 +694,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
             if(blazorWebView != null) {
                 blazorWebView.BackColor = backColor;
             }
+#endif
         }
 
         /// <summary>
@@ -640,7 +706,11 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
                 if(LookAndFeel != null) {
                     LookAndFeel.StyleChanged -= LookAndFeelStyleChanged;
                 }
+#if DX_STANDIN
+                chatView?.Dispose();
+#else
                 blazorWebView?.Dispose();
+#endif
                 designModeContent?.Dispose();
             }
             base.Dispose(disposing);
