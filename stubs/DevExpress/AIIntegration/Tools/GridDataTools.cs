@@ -12,6 +12,14 @@ namespace DevExpress.AIIntegration.Tools
         readonly AIToolsContext context;
         public GridDataTools(AIToolsContext context) { this.context = context; }
 
+        /// <summary>The model's tool calls may come on another thread: the grid is changed on its own.</summary>
+        static string OnGrid(GridView view, System.Func<string> change)
+        {
+            var control = view.GridControl as System.Windows.Forms.Control;
+            if (control != null && control.InvokeRequired) return (string)control.Invoke(change);
+            return change();
+        }
+
         GridColumn Column(GridView view, string column)
         {
             var c = view.Columns.FirstOrDefault(x => string.Equals(x.FieldName, column, System.StringComparison.OrdinalIgnoreCase))
@@ -32,11 +40,14 @@ namespace DevExpress.AIIntegration.Tools
         {
             var view = context.GetTarget<GridView>(target_identifier);
             var c = Column(view, column);
-            view.BeginUpdate();
-            foreach (var x in view.Columns) if (x != c && x.GroupIndex < 0) x.SortOrder = DevExpress.Data.ColumnSortOrder.None;
-            c.SortOrder = descending ? DevExpress.Data.ColumnSortOrder.Descending : DevExpress.Data.ColumnSortOrder.Ascending;
-            view.EndUpdate();
-            return "Sorted by " + c.FieldName;
+            return OnGrid(view, () =>
+            {
+                view.BeginUpdate();
+                foreach (var x in view.Columns) if (x != c && x.GroupIndex < 0) x.SortOrder = DevExpress.Data.ColumnSortOrder.None;
+                c.SortOrder = descending ? DevExpress.Data.ColumnSortOrder.Descending : DevExpress.Data.ColumnSortOrder.Ascending;
+                view.EndUpdate();
+                return "Sorted by " + c.FieldName;
+            });
         }
 
         [Description("Groups the grid by one more column (field name or caption).")]
@@ -44,30 +55,28 @@ namespace DevExpress.AIIntegration.Tools
         {
             var view = context.GetTarget<GridView>(target_identifier);
             var c = Column(view, column);
-            if (c.GroupIndex < 0) c.GroupIndex = view.GroupedColumns.Count;
-            return "Grouped by " + c.FieldName;
+            return OnGrid(view, () => { if (c.GroupIndex < 0) c.GroupIndex = view.GroupedColumns.Count; return "Grouped by " + c.FieldName; });
         }
 
         [Description("Removes all grouping from the grid.")]
         public string ClearGrouping(string target_identifier)
         {
-            context.GetTarget<GridView>(target_identifier).ClearGrouping();
-            return "Grouping cleared";
+            var view = context.GetTarget<GridView>(target_identifier);
+            return OnGrid(view, () => { view.ClearGrouping(); return "Grouping cleared"; });
         }
 
         [Description("Filters the grid with a criteria expression over the field names, e.g. [Qty] > 20 And [Name] = 'abc'.")]
         public string FilterGrid(string target_identifier, string criteria)
         {
             var view = context.GetTarget<GridView>(target_identifier);
-            view.ActiveFilterString = criteria;
-            return "Filter: " + view.ActiveFilterString;
+            return OnGrid(view, () => { view.ActiveFilterString = criteria; return "Filter: " + view.ActiveFilterString; });
         }
 
         [Description("Removes all filters from the grid.")]
         public string ClearFilter(string target_identifier)
         {
-            context.GetTarget<GridView>(target_identifier).ClearColumnsFilter();
-            return "Filter cleared";
+            var view = context.GetTarget<GridView>(target_identifier);
+            return OnGrid(view, () => { view.ClearColumnsFilter(); return "Filter cleared"; });
         }
     }
 }
