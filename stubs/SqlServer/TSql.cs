@@ -68,6 +68,14 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bDB_NAME\s*\(\s*\)", "'" + (catalog ?? "").Replace("'", "''") + "'", I);
             s = Regex.Replace(s, @"@@VERSION\b", "('Microsoft SQL Server stand-in on SQLite ' || sqlite_version())", I);
             s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);
+            // INFORMATION_SCHEMA.COLUMNS: the columns of every table and view, from SQLite's table_info.
+            s = Regex.Replace(s, @"\bINFORMATION_SCHEMA\s*\.\s*COLUMNS\b", "(SELECT m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, "
+                + "lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE, "
+                + "CASE WHEN instr(upper(p.type), 'CHAR') > 0 THEN CASE WHEN instr(p.type, '(') > 0 THEN CAST(substr(p.type, instr(p.type, '(') + 1) AS INTEGER) ELSE -1 END END AS CHARACTER_MAXIMUM_LENGTH, "
+                + "CASE WHEN (instr(upper(p.type), 'DEC') > 0 OR instr(upper(p.type), 'NUMERIC') > 0) AND instr(p.type, '(') > 0 THEN CAST(substr(p.type, instr(p.type, '(') + 1) AS INTEGER) END AS NUMERIC_PRECISION, "
+                + "CASE WHEN instr(p.type, ',') > 0 THEN CAST(substr(p.type, instr(p.type, ',') + 1) AS INTEGER) END AS NUMERIC_SCALE, "
+                + "CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE "
+                + "FROM sqlite_master m, pragma_table_info(m.name) p WHERE m.type IN ('table', 'view'))", I);
             s = Regex.Replace(s, @"(\[dbo\]|\bdbo)\s*\.\s*", "", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);

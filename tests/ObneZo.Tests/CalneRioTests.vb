@@ -131,6 +131,40 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
+    Public Sub F_A_T_KLR_ZAHLART_FromTheNavigation_NewThenSave_InTheGenericEditor_WritesTheRow()
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        C_Data.ExecuteSQL("INSERT INTO T_KLR_ZAHLART (ID, KURZ, LANG) VALUES (4, 'BAR', 'Bar')")
+        ' The caption comes from the navigation's table lists, which JaldeRio reads over its own connection.
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        Dim caption As String = Nothing
+        Try
+            Using f As New F_A_T_KLR_ZAHLART()
+                Dim m As Func(Of String, Object) = Function(n) GetType(F_A_T_TableUni).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        caption = f.Text
+                        m("bbiNeu").PerformClick()
+                        m("uctTabelleKurz").Value = "UEB"
+                        m("uctTabelleLang").Value = "Ueberweisung"
+                        m("bbiSpeichern").PerformClick()
+                        If m("bbiSpeichern").Enabled Then m("bbiAbbrechen").PerformClick()
+                        f.Close()
+                    End Sub))
+                f.Run(False)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+
+        Dim t As DataTable = C_Data.Table("SELECT ID, LANG FROM T_KLR_ZAHLART WHERE KURZ = 'UEB'")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(5, CInt(t.Rows(0)("ID")))
+        Assert.Equal("Ueberweisung", t.Rows(0)("LANG").ToString)
+        Assert.Equal(F_A_MasterTable.TableCaption("T_KLR_ZAHLART"), caption)
+    End Sub
+
+    <Fact>
     Public Sub F_A_T_GEMARKUNG_NewThenSave_ThroughTheFormsItems_WritesTheDistrict()
         Dim log As String = Path.Combine(_dir, "messages.log")
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)

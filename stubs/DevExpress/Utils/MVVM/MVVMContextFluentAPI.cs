@@ -91,7 +91,7 @@ namespace DevExpress.Utils.MVVM
                 bindingSource.CurrentItemChanged += (s, e) => { if (!busy && ViewModel != null) context.Execute(updateCommandSelector); };
         }
 
-        /// <summary>Calls action with the view-model value at once and after every change of it.</summary>
+        /// <summary>Calls action after every change of the view-model value (not with the value it has when bound).</summary>
         public void SetTrigger<TValue>(Expression<Func<TViewModel, TValue>> property, Action<TValue> triggerAction)
         {
             Func<TViewModel, TValue> read = property.Compile();
@@ -103,8 +103,11 @@ namespace DevExpress.Utils.MVVM
                 TValue value;
                 try { value = read(ViewModel); }
                 catch (NullReferenceException) { return; }
-                if (called && Equals(last, value)) return;
-                called = true; last = value;
+                // The first value read is the starting state: the action runs on changes only (the forms
+                // set their starting state themselves after binding).
+                if (!called) { called = true; last = value; return; }
+                if (Equals(last, value)) return;
+                last = value;
                 triggerAction(value);
             });
         }

@@ -1,0 +1,11 @@
+-- Master tables that the navigation opens in the generic table editor (017 F_A_T_MasterTables.vb), plain T-SQL.
+CREATE TABLE T_KLR_ZAHLART (
+    ID INT NOT NULL PRIMARY KEY,
+    NUMMER NVARCHAR(20) NULL,
+    KURZ NVARCHAR(20) NOT NULL,
+    LANG NVARCHAR(80) NULL,
+    LDNR INT NULL,
+    STANDART BIT NOT NULL DEFAULT 0,
+    UNZULASSIG BIT NOT NULL DEFAULT 0
+)
+GO
