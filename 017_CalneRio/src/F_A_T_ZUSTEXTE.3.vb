@@ -69,7 +69,7 @@ Zustext_Label:
             recRich.Text = Row("ZUSTEXT_RICH").ToString
             If Not IsDBNull(Row("ZUSTEXT_RICH")) Then
                 Dim zdoc As New MemoryStream(CType(Row("ZUSTEXT_RICH"), Byte()))
-                recRich.Document.LoadDocument(zdoc, DocumentFormat.Rtf)
+                recRich.Document.LoadDocument(zdoc, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
             End If
             recRich.Document.EndUpdate()
             FillTextBausteine()
@@ -157,7 +157,7 @@ Zustext_Label:
                 ID_T_ZUSTEXT = CInt(gvZusText.GetDataRow(gvZusText.FocusedRowHandle)("ID").ToString)
             End If
             stream = New MemoryStream
-            recRich.Document.SaveDocument(stream, DocumentFormat.Rtf)
+            recRich.Document.SaveDocument(stream, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
             Dim updPars As Microsoft.Data.SqlClient.SqlParameter() = {
                 C_Data.ParBindVarBinary("@p_ric", stream.ToArray()),
                 New Microsoft.Data.SqlClient.SqlParameter("@p_id", CInt(ucnID.Value)),

@@ -22,6 +22,9 @@ namespace DevExpress.XtraRichEdit.API.Native
             return new DocumentRange(pos?.ToInt() ?? 0, (text ?? "").Length);
         }
         public DocumentRange Range { get { return new DocumentRange(0, Box.TextLength); } }
+        /// <summary>Batches changes: the text box does not lay out until the matching EndUpdate.</summary>
+        public void BeginUpdate() { Box.SuspendLayout(); }
+        public void EndUpdate() { Box.ResumeLayout(); }
         public void LoadDocument(System.IO.Stream stream, DevExpress.XtraRichEdit.DocumentFormat format)
         {
             var text = new System.IO.StreamReader(stream, System.Text.Encoding.Default).ReadToEnd();
