@@ -273,6 +273,7 @@ Public Enum ucMssgBoxTyp
     ucMssgstop = Fehler
     UnterbruchFehler = Fehler
     MsgWarn = Fehler
+    MsgIcon_Exclamation = Fehler
     mssgOK = Info
     BoxOK = Info
     ucMssgBoxTyp_MsgOk = Info
