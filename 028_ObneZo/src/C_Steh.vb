@@ -106,6 +106,23 @@ Public Class C_Steh
         Return True
     End Function
 
+    ''' <summary>
+    ''' The serial change of protocol rows (ribbon "Serienänderung" on the STEH node): the user picks the rows in the
+    ''' selection list (ANDERUNG2_STEH, into #tmp_Ander), then sets the new values in F_Steh_Anderung.
+    ''' </summary>
+    Public Shared Function Anderung(ByVal CaptionOfHiz As String) As Boolean
+        C_Data.ExecuteSQL("CREATE TABLE #tmp_Ander (ID int PRIMARY KEY)")
+        Try
+            Dim frmIZ As New F_IZ_Ribb
+            If Not frmIZ.RunMDI("ANDERUNG2_STEH", 0, False, CaptionOfHiz) Then Return False
+            Dim frm As New F_Steh_Anderung
+            Anderung = frm.Run()
+            frm.Dispose()
+        Finally
+            C_Data.ExecuteSQL("DROP TABLE #tmp_Ander")
+        End Try
+    End Function
+
     ' Copies a row's values: for the head (pKeyColumn ID) onto the new head's row, for a protocol row as a new row
     ' of the new head (pKeyColumn its head column).
     Private Shared Sub CopyRow(ByVal pTable As String, ByVal pRow As DataRow, ByVal pKeyColumn As String, ByVal pKey As Integer)

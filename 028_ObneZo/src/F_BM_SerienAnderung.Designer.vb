@@ -1,5 +1,6 @@
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Ribbon
+Imports System
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views.Grid
 

@@ -1,5 +1,6 @@
 Imports DevExpress.XtraEditors
 Imports System.ComponentModel
+Imports System
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views.Grid
 Imports CalneRio.C_FormAction

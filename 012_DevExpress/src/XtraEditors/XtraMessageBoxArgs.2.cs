@@ -3,7 +3,9 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using DevExpress.LookAndFeel;
+#if !DX_STANDIN
 using DevExpress.Skins;
+#endif
 using DevExpress.Utils;
 
 namespace DevExpress.XtraEditors {
@@ -16,7 +18,9 @@ namespace DevExpress.XtraEditors {
 			null, owner, text, caption, buttons, icon, defaultButtonIndex, DefaultBoolean.Default, MessageBeepSound.None) { }
 		public XtraMessageBoxArgs(UserLookAndFeel lookAndFeel = null, IWin32Window owner = null, string text = null, string caption = null, DialogResult[] buttons = null, Icon icon = null,
 			int defaultButtonIndex = 0, DefaultBoolean allowHtmlText = DefaultBoolean.Default, MessageBeepSound beep = MessageBeepSound.None) : base(lookAndFeel, owner, caption, buttons, defaultButtonIndex, allowHtmlText, beep) {
+#if !DX_STANDIN
 			ImageOptions = new MessageBoxImageOptions();
+#endif
 			Text = text;
 			Icon = icon;
 			// All three paddings start at DefaultPadding; assigning any other value pins that
@@ -25,25 +29,35 @@ namespace DevExpress.XtraEditors {
 			TextPadding = DefaultPadding;
 			DoNotShowAgainCheckBoxPadding = DefaultPadding;
 			UseSkinPaddings = DefaultBoolean.Default;
+#if !DX_STANDIN
 #pragma warning disable CS0618 // Type or member is obsolete
 			Appearance = new DevExpress.Utils.FrozenAppearance();
 #pragma warning restore CS0618 // Type or member is obsolete
+#else
+			Appearance = new AppearanceObject();
+#endif
 		}
 		public string Text { get; set; }
+#if !DX_STANDIN
 		[Browsable(false), EditorBrowsable(EditorBrowsableState.Never)]
 		public Icon Icon { get => ImageOptions.Icon; set => ImageOptions.Icon = value; }
 		public MessageBoxImageOptions ImageOptions { get; private set; }
+#else
+		public Icon Icon { get; set; }
+#endif
 		public event HyperlinkClickEventHandler HyperlinkClick;
 		public bool UseGdiPlusTextPainter { get; set; }
 		public AppearanceObject Appearance { get; private set; }
 		[Browsable(false), EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GdiRenderedText { get => UseGdiPlusTextPainter; set => UseGdiPlusTextPainter = value; }
 		protected internal virtual void RaiseHyperlinkClick(HyperlinkClickEventArgs e) => HyperlinkClick?.Invoke(this, e);
+#if !DX_STANDIN
 		public event EventHandler<XtraMessageBoxLoadArgs> Load;
 		internal void RaiseLoad(object sender, XtraMessageBoxLoadArgs e) => Load?.Invoke(sender, e);
 
 		public event EventHandler<XtraMessageBoxClosedArgs> Closed;
 		internal void RaiseClosed(object sender, XtraMessageBoxClosedArgs e) => Closed?.Invoke(sender, e);
+#endif
 
 		public bool DoNotShowAgainCheckBoxVisible { get; set; }
 		public string DoNotShowAgainCheckBoxText { get; set; }
@@ -56,18 +70,21 @@ namespace DevExpress.XtraEditors {
 		internal bool HasRegistryKey => !string.IsNullOrWhiteSpace(RegistryKey);
 		public string RegistryPath { get; set; }
 		internal bool HasRegistryPath => !string.IsNullOrWhiteSpace(RegistryPath);
+#if !DX_STANDIN
 		/// <summary>
 		/// A visible check box forces right-aligned buttons; otherwise the XtraMessageBox-wide
 		/// alignment applies.
 		/// </summary>
 		protected override HorizontalAlignment DefaultButtonsAlignment =>
 			DoNotShowAgainCheckBoxVisible ? HorizontalAlignment.Right : XtraMessageBox.ButtonsAlignment;
+#endif
 
 		public Padding IconPadding { get; set; }
 		public Padding TextPadding { get; set; }
 		public Padding DoNotShowAgainCheckBoxPadding { get; set; }
 		public DefaultBoolean UseSkinPaddings { get; set; }
 
+#if !DX_STANDIN
 		/// <summary>
 		/// Default defers to XtraMessageBox.UseSkinPaddings; True or False overrides it for this
 		/// box only.
@@ -161,6 +178,7 @@ namespace DevExpress.XtraEditors {
 				return viewPadding.ToPadding();
 			}
 		}
+#endif
 
 		/// <summary>
 		/// Hashes every setting that shapes the box, so two boxes shown with the same settings

@@ -13,5 +13,6 @@ namespace DevExpress.Utils
                 return hash;
             }
         }
+        public static int CombineGeneric(params object[] values) { return CalculateGeneric(values); }
     }
 }

@@ -1,10 +1,10 @@
-// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl (a group box).
+// Stand-in for the DevExpress library: DevExpress.XtraEditors.GroupControl (a panel with a caption, as the library's GroupControl is a PanelControl).
 using System.ComponentModel;
 using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors
 {
-    public class GroupControl : GroupBox, ISupportInitialize
+    public class GroupControl : PanelControl, ISupportInitialize
     {
         public DevExpress.Utils.GroupElementLocation CustomHeaderButtonsLocation { get; set; }
         private bool _showCaption = true;
@@ -12,8 +12,10 @@ namespace DevExpress.XtraEditors
         public DevExpress.Utils.ImageOptions CaptionImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public bool ShowCaption { get => _showCaption; set { _showCaption = value; base.Text = value ? _caption : ""; } }
-        public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; } }
-        public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public override string Text { get => _caption; set { _caption = value ?? ""; base.Text = _showCaption ? _caption : ""; Invalidate(); } }
+        /// <summary>The caption stands at the top; the controls lie below it.</summary>
+        protected override void OnPaint(PaintEventArgs e) { base.OnPaint(e); if (_showCaption) TextRenderer.DrawText(e.Graphics, _caption, Font, new System.Drawing.Point(4, 2), ForeColor); }
+        public override System.Drawing.Rectangle DisplayRectangle { get { var r = base.DisplayRectangle; int h = _showCaption ? Font.Height + 4 : 0; return new System.Drawing.Rectangle(r.X, r.Y + h, r.Width, System.Math.Max(0, r.Height - h)); } }
         public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
         public event System.EventHandler<DevExpress.XtraBars.Docking2010.BaseButtonEventArgs> CustomButtonClick;
         readonly System.Collections.Generic.List<Button> headerButtons = new System.Collections.Generic.List<Button>();

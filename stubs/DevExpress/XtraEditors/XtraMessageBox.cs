@@ -28,6 +28,23 @@ namespace DevExpress.XtraEditors
             return logged ?? MessageBox.Show(owner, text, caption);
         }
 
+        /// <summary>Shows the box the args describe (text, caption, buttons, default button); the auto-close delay is the vendor's form's.</summary>
+        public static DialogResult Show(XtraMessageBoxArgs args)
+        {
+            MessageBoxButtons buttons = MessageBoxButtons.OK;
+            string set = string.Join(",", args.Buttons);
+            if (set == "OK,Cancel") buttons = MessageBoxButtons.OKCancel;
+            else if (set == "Yes,No") buttons = MessageBoxButtons.YesNo;
+            else if (set == "Yes,No,Cancel") buttons = MessageBoxButtons.YesNoCancel;
+            else if (set == "Retry,Cancel") buttons = MessageBoxButtons.RetryCancel;
+            else if (set == "Abort,Retry,Ignore") buttons = MessageBoxButtons.AbortRetryIgnore;
+            MessageBoxDefaultButton def = args.DefaultButtonIndex == 2 ? MessageBoxDefaultButton.Button3 : args.DefaultButtonIndex == 1 ? MessageBoxDefaultButton.Button2 : MessageBoxDefaultButton.Button1;
+            MessageBoxIcon icon = args.Icon == null ? MessageBoxIcon.None : MessageBoxIcon.Information;
+            DialogResult? logged = Logged(args.Text, args.Caption, buttons, def);
+            if (logged != null) return logged.Value;
+            return args.Owner != null ? MessageBox.Show(args.Owner, args.Text, args.Caption, buttons, icon, def) : MessageBox.Show(args.Text, args.Caption, buttons, icon, def);
+        }
+
         static DialogResult? Logged(string text, string caption, MessageBoxButtons buttons, MessageBoxDefaultButton defaultButton)
         {
             string log = Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG");

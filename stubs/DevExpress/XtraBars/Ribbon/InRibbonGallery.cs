@@ -20,5 +20,7 @@ namespace DevExpress.XtraBars.Ribbon
         public int RowCount { get; set; }
         public bool ShowItemText { get; set; }
         public bool ShowGroupCaption { get; set; }
+        /// <summary>A DevExpress.Utils.Drawing.ImageLayoutMode (that namespace stands in the assembly of stubs/DevExpress.Drawing).</summary>
+        public System.Enum ItemImageLayout { get; set; }
     }
 }
