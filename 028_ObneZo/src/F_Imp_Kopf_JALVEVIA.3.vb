@@ -6,7 +6,7 @@ Partial Class F_Imp_Kopf_JALVEVIA
     ''' Returns a two-column table, ID and KURZ, holding one entry per importable field. Each label
     ''' ends with the group name in brackets, and the value is the field name within its group.
     ''' </summary>
-    Private Function FillRepositoryItemComboBox2() As DataTable
+    Friend Shared Function FillRepositoryItemComboBox2() As DataTable
 
         Dim useModel As String = ""
 

@@ -13,7 +13,7 @@ Imports ValvaLia.C_ComboCF
 Partial Public Class F_Imp_Kopf_JALVEVIA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub addRow(ByRef pDtByRef As DataTable, ByVal pKurz As String, pId As String)
+    Private Shared Sub addRow(ByRef pDtByRef As DataTable, ByVal pKurz As String, pId As String)
 
         Dim row = pDtByRef.NewRow
         row.Item("ID") = pId

@@ -20,7 +20,7 @@ Partial Public Class F_Imp_Kopf_NG_mobile
     ''' a fixed order: header, lot, pile, item, then one group per invoice address type. Optional
     ''' header and lot fields depend on the standard HAB_LOS model.
     ''' </summary>
-    Friend Shared Function FillRepositoryItemComboBox2() As DataTable
+    Private Function FillRepositoryItemComboBox2() As DataTable
 
         Dim TabModel As DataTable
         Dim c As String = ""

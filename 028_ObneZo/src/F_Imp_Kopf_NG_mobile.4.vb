@@ -25,7 +25,7 @@ Partial Public Class F_Imp_Kopf_NG_mobile
     ''' <summary>
     ''' The table must have ID and KURZ columns.
     ''' </summary>
-    Private Shared Sub addRow(ByRef pDtByRefdt As DataTable, pKurz As String, pId As String)
+    Private Sub addRow(ByRef pDtByRefdt As DataTable, pKurz As String, pId As String)
 
         Dim row As DataRow = pDtByRefdt.NewRow
         row("ID") = pId

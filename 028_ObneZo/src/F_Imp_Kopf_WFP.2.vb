@@ -60,7 +60,7 @@ Partial Public Class F_Imp_Kopf_WFP
         AddHandler CType(GridColumn1.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit).EditValueChanged, AddressOf GridColumn1_EditValueChanged
 
 
-        GridColumn2.ColumnEdit = JalviVia.C_GridDX.FormatLookUpEdit(F_Imp_Kopf_NG_mobile.FillRepositoryItemComboBox2())
+        GridColumn2.ColumnEdit = JalviVia.C_GridDX.FormatLookUpEdit(F_Imp_Kopf_JALVEVIA.FillRepositoryItemComboBox2())
         GridColumn2.OptionsColumn.AllowEdit = True
         GridColumn2.Caption = ColStringFormRad("1517")
 
