@@ -15,6 +15,11 @@ Imports CalneRio
 Imports db = DorlaVex.C_Data
 
 Public Class C_BririvoAnlieferbestatig
+    ''' <summary>Status a delivery confirmation is saved with (10 new, 20 in progress, 30 cancelled).</summary>
+    Public Enum eAnlieferStatus
+        InBearbeitungAnlieferung = 20
+        StorniertAnlieferung = 30
+    End Enum
     ''' <summary>
     ''' Runs before any shared member, so C_LogistikDLL always carries the current user and ACL.
     ''' </summary>
@@ -640,7 +645,7 @@ Public Class C_BririvoAnlieferbestatig
 
     Public Shared Function SetFreigabe(ByVal IDs As String) As Boolean
         SetFreigabe = False
-        Dim ids_Arr As String() = IDs.Split(",", StringSplitOptions.None)
+        Dim ids_Arr As String() = IDs.Split({","}, StringSplitOptions.None)
         IDs = ""
         For i As Integer = 0 To ids_Arr.Count - 1
             ' Only IDs the custom check does not reject (result >= 0) are released. CInt throws on

@@ -7,6 +7,7 @@ namespace DevExpress.XtraBars
         public BarCheckItem() { ItemClick += (s, e) => Checked = !Checked; }
         public BarCheckItem(DevExpress.XtraBars.Ribbon.RibbonBarManager manager) : this() { if (manager != null && manager.Ribbon != null) manager.Ribbon.Items.Add(this); }
         public BarCheckItem(BarManager manager, bool check) : this() { isChecked = check; if (manager != null) manager.Items.Add(this); }
+        /// <summary>An item made in code for a ribbon: it joins the ribbon's items.</summary>
         public bool BindableChecked { get { return Checked; } set { Checked = value; } }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public BarCheckStyles CheckStyle { get; set; }

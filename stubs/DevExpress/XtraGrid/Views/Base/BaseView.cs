@@ -19,6 +19,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void RefreshData() { }
         public string Name { get; set; } = "";
         public object Tag { get; set; }
+        /// <summary>The rows a view shows; a view without data rows has none.</summary>
         public string ViewCaption { get; set; } = "";
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         /// <summary>Raised when the grid control is double-clicked.</summary>
@@ -37,6 +38,8 @@ namespace DevExpress.XtraGrid.Views.Base
         protected internal void RaiseMouseMove(System.Windows.Forms.MouseEventArgs e) { MouseMove?.Invoke(this, e); }
         protected internal void RaiseKeyUp(System.Windows.Forms.KeyEventArgs e) { KeyUp?.Invoke(this, e); }
         public event EventHandler Click;
+        /// <summary>Raised after the view's layout changes.</summary>
+        public event EventHandler Layout;
         protected internal void RaiseClick(EventArgs e) { Click?.Invoke(this, e); }
         /// <summary>Raised when the grid's data source (or the view's grid) changes.</summary>
         public event EventHandler DataSourceChanged;
@@ -56,7 +59,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void EndUpdate() { if (lockUpdate > 0) lockUpdate--; LayoutChanged(); }
         public bool IsUpdateLocked { get { return lockUpdate > 0; } }
         /// <summary>Shows the view's current columns in its grid, unless updates are locked.</summary>
-        public virtual void LayoutChanged() { if (lockUpdate == 0 && GridControl != null) GridControl.RefreshView(); }
+        public virtual void LayoutChanged() { if (lockUpdate == 0 && GridControl != null) GridControl.RefreshView(); if (lockUpdate == 0) Layout?.Invoke(this, EventArgs.Empty); }
 
         protected virtual XElement SaveLayoutCore() { return new XElement("XtraSerializer"); }
         protected virtual void RestoreLayoutCore(XElement root) { }

@@ -79,6 +79,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public object DataSource { get { var ds = GridControl == null ? null : GridControl.DataSource; var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
         public object GetFocusedRow() { return GetRow(FocusedRowHandle); }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
+        /// <summary>The row object of the focused row (a DataRowView for a DataTable source), or null.</summary>
         public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(FocusedRowHandle, fieldName); }
         public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(FocusedRowHandle, column); }
         public void SetFocusedRowCellValue(GridColumn column, object value) { SetRowCellValue(FocusedRowHandle, column, value); }
@@ -98,6 +99,19 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (Convert.ToString(GetRowCellValue(i, column)) == Convert.ToString(value)) return i;
             return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         }
+        /// <summary>The handle of the first row from startRowHandle on whose column shows the text, or GridControl.InvalidRowHandle.</summary>
+        public int LocateByDisplayText(int startRowHandle, GridColumn column, string text)
+        {
+            for (int i = Math.Max(0, startRowHandle); column != null && i < RowCount; i++)
+                if (GetRowCellDisplayText(i, column) == text) return i;
+            return DevExpress.XtraGrid.GridControl.InvalidRowHandle;
+        }
+        public void MoveNext() { MoveBy(1); }
+        public bool IsLastRow { get { return FocusedRowHandle >= 0 && FocusedRowHandle == RowCount - 1; } }
+        /// <summary>Without multi-select there is no selection but the focused row, so nothing to unselect.</summary>
+        public virtual void UnselectRow(int rowHandle) { }
+        /// <summary>Deletes the selected rows, last first so the handles stay valid.</summary>
+        public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the list index, so this is the row's cell value.</summary>
         public object GetListSourceRowCellValue(int listSourceRowIndex, string fieldName) { return GetRowCellValue(listSourceRowIndex, fieldName); }
         public int TopRowIndex { get; set; }
@@ -113,8 +127,6 @@ namespace DevExpress.XtraGrid.Views.Base
             if (l[rowHandle] is DataRowView v) v.Delete(); else l.RemoveAt(rowHandle);
             if (GridControl != null) GridControl.RefreshData();
         }
-        /// <summary>Deletes the selected rows, last first, so the handles of the others stay valid.</summary>
-        public void DeleteSelectedRows() { foreach (int h in GetSelectedRows().OrderByDescending(h => h)) DeleteRow(h); }
         /// <summary>A row handle is the index of the row in the DataSource's list.</summary>
         readonly System.Collections.Generic.Dictionary<GridColumn, string> columnErrors = new System.Collections.Generic.Dictionary<GridColumn, string>();
         public void SetColumnError(GridColumn column, string errorText) { if (column == null) return; if (string.IsNullOrEmpty(errorText)) columnErrors.Remove(column); else columnErrors[column] = errorText; }
@@ -128,6 +140,8 @@ namespace DevExpress.XtraGrid.Views.Base
             return pd == null ? null : pd.GetValue(row);
         }
         /// <summary>The cell's text: the column's DisplayFormat, else (when that has no format) its ColumnEdit's display text.</summary>
+        /// <summary>The display text of the cell in the column of that field name ("" when there is no such column).</summary>
+        public string GetRowCellDisplayText(int rowHandle, string fieldName) { return GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName)); }
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
         {
             if (column == null) return "";

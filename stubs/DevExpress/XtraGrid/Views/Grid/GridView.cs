@@ -77,7 +77,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!IsValidRowHandle(rowHandle)) return;
             if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
-        public void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
+        public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
@@ -95,9 +95,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
-        public void MoveNext() { MoveBy(1); }
         public int IndicatorWidth { get; set; } = -1;
-        public bool IsLastRow { get { return FocusedRowHandle >= 0 && FocusedRowHandle == RowCount - 1; } }
         /// <summary>Hit testing is not done; a point hits no row.</summary>
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
 
@@ -183,5 +181,28 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Conditional formats are not drawn by the stand-in: the lists keep what is added.</summary>
         public List<object> FormatConditions { get; } = new List<object>();
         public List<object> FormatRules { get; } = new List<object>();
+        /// <summary>Detail rows are not shown: expanding a master row raises MasterRowExpanded, collapsing does nothing.</summary>
+        public void SetMasterRowExpanded(int rowHandle, bool expanded) { if (expanded) ExpandMasterRow(rowHandle); }
+        /// <summary>Groups are always shown expanded by the stand-in.</summary>
+        public void SetRowExpanded(int rowHandle, bool expanded) { }
+        public void ExpandGroupRow(int rowHandle) { }
+        public void ClearFindFilter() { ApplyFindFilter(""); }
+        public void UpdateSummary() { LayoutChanged(); }
+        /// <summary>Whether detail views opened from this view take its settings (kept; the stand-in opens no detail views).</summary>
+        public bool SynchronizeClones { get; set; } = true;
+        readonly HashSet<int> expandedMasterRows = new HashSet<int>();
+        /// <summary>Keeps whether a master row is expanded; the stand-in draws no detail views under it.</summary>
+        public bool GetMasterRowExpanded(int rowHandle) { return expandedMasterRows.Contains(rowHandle); }
+        /// <summary>The column chooser: a window listing the columns; checking one shows it, unchecking hides it.</summary>
+        public void ShowCustomization()
+        {
+            var f = new System.Windows.Forms.Form { Text = "Customization", Width = 240, Height = 320, ShowInTaskbar = false };
+            var list = new System.Windows.Forms.CheckedListBox { Dock = System.Windows.Forms.DockStyle.Fill, CheckOnClick = true };
+            var cols = Columns.Cast<GridColumn>().ToList();
+            foreach (var c in cols) list.Items.Add(string.IsNullOrEmpty(c.Caption) ? c.FieldName : c.Caption, c.Visible);
+            list.ItemCheck += (s, e) => cols[e.Index].Visible = e.NewValue == System.Windows.Forms.CheckState.Checked;
+            f.Controls.Add(list);
+            f.Show();
+        }
     }
 }
