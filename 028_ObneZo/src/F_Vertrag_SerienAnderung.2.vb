@@ -2,6 +2,7 @@ Imports LanviVo.C_Optionen
 Imports LanviVo.C_Position
 Imports DevExpress.XtraEditors
 Imports System.ComponentModel
+Imports System
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Views.Grid
 Imports CalneRio.C_FormAction
