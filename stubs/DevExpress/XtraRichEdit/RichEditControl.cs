@@ -46,23 +46,9 @@ namespace DevExpress.XtraRichEdit
             var args = new PopupMenuShowingEventArgs(menu);
             PopupMenuShowing?.Invoke(this, args);
             args.Menu?.ShowPopup(box, location);
-            Document.Box.MouseUp += (s, e) => { if (e.Button == MouseButtons.Right) ShowPopupMenu(e.Location); };
         }
         public event System.EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
         public event BeforeExportEventHandler BeforeExport;
-        public event PopupMenuShowingEventHandler PopupMenuShowing;
-        /// <summary>A right click offers cut, copy and paste; PopupMenuShowing may change the items, an empty menu is not shown.</summary>
-        void ShowPopupMenu(System.Drawing.Point pos)
-        {
-            var box = Document.Box;
-            var menu = new DevExpress.Utils.Menu.DXPopupMenu();
-            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Cut", (s, e) => box.Cut()) { Enabled = !box.ReadOnly && box.SelectionLength > 0 });
-            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Copy", (s, e) => box.Copy()) { Enabled = box.SelectionLength > 0 });
-            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem("Paste", (s, e) => box.Paste()) { Enabled = !box.ReadOnly });
-            var args = new PopupMenuShowingEventArgs(menu);
-            PopupMenuShowing?.Invoke(this, args);
-            if (args.Menu != null && args.Menu.Items.Count > 0) args.Menu.ShowPopup(box, pos);
-        }
         public RichEditControlOptions Options { get; } = new RichEditControlOptions();
         public object MenuManager { get; set; }
         /// <summary>The document as HTML (paragraphs as lines); setting it loads HTML.</summary>
