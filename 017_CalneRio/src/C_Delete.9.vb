@@ -162,7 +162,7 @@ End Class
 ''' Opens a mail through Outlook or F_MailNew and, for the dialog path, writes the sent mail into
 ''' the journal of each address in _ID_ADRs.
 ''' </summary>
-Public Class c_eMail
+Partial Public Class c_eMail
 
     Public Event EmailSendet As C_MailClient.EmailSendedEventHandler
     ''' <summary>

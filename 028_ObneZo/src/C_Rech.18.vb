@@ -137,7 +137,7 @@ Partial Public Class C_Rech
                     Dim lStrLoginInit As String
                     '-----------------
                     lStrActualTime = MidetorLocCore.C_Loc.DatabaseActualTime()
-                    lStrLoginInit = CalbeTra.C_LoginStat.LoginInitName
+                    lStrLoginInit = LanviVo.C_SharedData.User_Kurz
                     '-----------------
                     lStrSubj = loFrmEmailAddr.FillRecId
 

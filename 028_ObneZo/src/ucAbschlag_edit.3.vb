@@ -107,9 +107,9 @@ Partial Public Class ucAbschlag_edit
                 Dim ButtoViewInfos = DirectCast(DirectCast(e.Cell, Grid.ViewInfo.GridCellInfo).ViewInfo, DevExpress.XtraEditors.ViewInfo.ButtonEditViewInfo)
 
                 If bolReadOnly Then
-                    ButtoViewInfos.RightButtons(0).State = DevExpress.Utils.Drawing.ObjectState.Disabled
+                    ButtoViewInfos.RightButtons(0).State = ButtonState.Inactive
                 Else
-                    ButtoViewInfos.RightButtons(0).State = DevExpress.Utils.Drawing.ObjectState.Normal
+                    ButtoViewInfos.RightButtons(0).State = ButtonState.Normal
                 End If
             Case colLINE.Name
 

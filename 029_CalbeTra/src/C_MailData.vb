@@ -3,7 +3,7 @@ Imports System.Net.Mail
 ''' <summary>
 ''' Data of one outgoing message. The address properties hold semicolon-separated lists.
 ''' </summary>
-Public Class C_MailData
+Partial Public Class C_MailData
     Inherits C_ValidData
     ''' <summary>
     ''' Only MailTo is set here. All other text fields stay Nothing until assigned.

@@ -8,5 +8,7 @@ namespace DevExpress.XtraEditors.ViewInfo
     {
         /// <summary>The button under the point: none, as no button has a place.</summary>
         public object ButtonInfoByPoint(Point p) { return null; }
+        /// <summary>The buttons on the right: the editor's default button.</summary>
+        public System.Collections.Generic.List<EditorButtonObjectInfo> RightButtons { get; } = new System.Collections.Generic.List<EditorButtonObjectInfo> { new EditorButtonObjectInfo() };
     }
 }
