@@ -125,7 +125,7 @@ Partial Public Class C_Rech
             ' Runs when the form reports a send. It uses pStrEmailSend, lBytDocumentState and
             ' pIdRechKopf as they stand when the form is shown.
             AddHandler loFrmEmailAddr.EmailSendet,
-                Sub(loMailPro As CalbeTra.C_MailData)
+                Sub(loMailPro As CalbeTra.C_MailData, sended As Boolean, ReturnErrorMsg As String)
                     ''update email send
                     Dim pStrINSSqlText As String = ""
                     Dim lStrEmailSend As String = ""
