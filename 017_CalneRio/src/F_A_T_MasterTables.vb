@@ -569,3 +569,16 @@ Public Class F_A_T_VERFAHREN
         End Get
     End Property
 End Class
+
+''' <summary>
+''' The navigation's table entry MODELS (the saved grid models, "Vergleichsmodelle"): the program's own model dialog
+''' F_ModelsDX, which edits the table MODELS, over the models saved without a relation.
+''' </summary>
+Public Class F_A_MODELS
+    Inherits F_ModelsDX
+
+    Public Overloads Function Run(ByVal pReadOnly As Boolean) As Boolean
+        Dim IdSelected As Integer = 0
+        Return Run("", "", IdSelected)
+    End Function
+End Class
