@@ -6,4 +6,6 @@ Public Enum C_LocColString
     Dialog = 0
     Kurz = 1
     Grid = 2
+    ''' <summary>The name some forms use for the dialog texts.</summary>
+    Form = Dialog
 End Enum

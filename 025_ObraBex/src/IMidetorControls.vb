@@ -6,6 +6,8 @@ Public Enum MidetorCaptionPosition
     NoCaption
     InlineCaption
     Right
+    ''' <summary>The designer's name for NoCaption.</summary>
+    NoLabel = NoCaption
 End Enum
 Public Enum MidetorEditorSize
     Normal
@@ -19,6 +21,9 @@ Public Enum MidetorEditorSize
     ''' </summary>
     Small
     Large
+    ''' <summary>Designer names; sized like Normal.</summary>
+    MiddleEdit
+    LargePill
 End Enum
 
 Public Interface IMidetorControls

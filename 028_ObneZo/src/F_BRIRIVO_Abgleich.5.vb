@@ -251,6 +251,34 @@ Partial Public Class F_BRIRIVO_Abgleich
         End If
     End Sub
 
+    ''' <summary>
+    ''' The "..." button opens the HAB list as a selection grid; the chosen HAB goes into the focused row.
+    ''' </summary>
+    Private Sub OnButtonClickEvent(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+        ' The dropdown button raises the same event; only the button tagged AUSWAHL_FORM opens the list.
+        If Convert.ToString(e.Button.Tag) <> "AUSWAHL_FORM" OrElse gvLFS.FocusedRowHandle < 0 Then Exit Sub
+        Using frm As New CalneRio.F_GridHelp
+            If frm.Run(dataSourceHab, "BRIRIVO_ABGLEICH_HAB", Convert.ToString(gvLFS.GetRowCellValue(gvLFS.FocusedRowHandle, "ID_HAB_KOPF"))) Then
+                sender.EditValue = CInt(frm.SelectedIds)
+                gvLFS.SetRowCellValue(gvLFS.FocusedRowHandle, "ID_HAB_KOPF", CInt(frm.SelectedIds))
+                gvLFS.CloseEditor()
+            End If
+        End Using
+    End Sub
+
+    ' The "..." button is disabled while the dropdown list is open and enabled again when it closes.
+    Private Sub lueHab_BeforePopup(sender As Object, e As EventArgs)
+        For Each btn As EditorButton In sender.Properties.Buttons
+            If Convert.ToString(btn.Tag) = "AUSWAHL_FORM" Then btn.Enabled = False
+        Next
+    End Sub
+
+    Private Sub Lue_Hab_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs)
+        For Each btn As EditorButton In sender.Properties.Buttons
+            If Convert.ToString(btn.Tag) = "AUSWAHL_FORM" Then btn.Enabled = True
+        Next
+    End Sub
+
     Private Sub gvLFS_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvLFS.CellValueChanged
         If e.RowHandle >= 0 Then
             Select Case e.Column.FieldName
@@ -288,7 +316,7 @@ Partial Public Class F_BRIRIVO_Abgleich
 
     Private Sub gvLFS_CustomDrawCell(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvLFS.CustomDrawCell
         If e.RowHandle >= 0 AndAlso e.Column.FieldName = "ID_HAB_KOPF" Then
-            ErrorCell(e)
+            ErrorCell(e, DevExpress.XtraEditors.DXErrorProvider.ErrorType.None)
             If gvLFS.GetRowCellValue(e.RowHandle, "NUMMER") Is Nothing AndAlso gvLFS.GetRowCellValue(e.RowHandle, e.Column.FieldName).ToString() = "" Then
                 ' The leading "0" turns an empty ID into 0 instead of failing the conversion. "17"
                 ' becomes "017", which is 17.

@@ -73,11 +73,11 @@ Partial Public Class F_BRIRIVO_EmailSend
     Private Sub SendMails()
         ' Handlers are attached only here, and this runs once from RunMDI. RefreshData restarts
         ' the worker without calling this, since attaching twice would run each handler twice.
-        AddHandler bgwEmail.DoWork, AddressOf SendEmail
+        AddHandler bgwEmail.DoWork, AddressOf bgwErstellung_DoWork
         'now event to handle when thread completes
-        AddHandler bgwEmail.RunWorkerCompleted, AddressOf bgwEmail_RunWorkerCompleted
+        AddHandler bgwEmail.RunWorkerCompleted, AddressOf bgwErstellung_RunWorkerCompleted
         'add event handler for progress update
-        AddHandler bgwEmail.ProgressChanged, AddressOf bgwEmail_ProgressChanged
+        AddHandler bgwEmail.ProgressChanged, AddressOf bgwErstellung_ProgressChanged
         bgwEmail.RunWorkerAsync()
     End Sub
     Private Sub ShowResult()

@@ -1,4 +1,5 @@
 Imports WfpLocCore
+Imports enuLanguage = WfpLocCore.C_LocColString
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class F_BRIRIVO_LSCH_Vorlage

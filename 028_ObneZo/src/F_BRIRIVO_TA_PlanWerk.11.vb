@@ -61,7 +61,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
 						' Adding a day and removing a minute moves the end from the last week day
 						' at 00:00 to 23:59 of that same day.
-						vData.Add(New BririvoAssistentData(vTransport, vAction) With {.ID_Kopf = .Rows(i)("ID"), .TranspMenge = vTranspMenge, .RestMenge = vRestMenge, .CountTA = VCountTA, .AdrTranporter_ID = "0" & .Rows(i)("VALUE_ID_ADR_TRANSPORTER").ToString, .Holzsote_ID = "0" & .Rows(i)("ID_T_HOLZSORTE").ToString, .DatumLieferVon = c_format.GetFirstDayOfWeek(vDateLief), .DatumLieferBis = c_format.GetLastDayOfWeek(vDateLief).AddDays(+1).AddMinutes(-1)})
+						vData.Add(New BririvoAssistentData(vTransport, vAction) With {.ID_Kopf = dsSource.Tables("BM").Rows(i)("ID"), .TranspMenge = vTranspMenge, .RestMenge = vRestMenge, .CountTA = VCountTA, .AdrTranporter_ID = "0" & dsSource.Tables("BM").Rows(i)("VALUE_ID_ADR_TRANSPORTER").ToString, .Holzsote_ID = "0" & dsSource.Tables("BM").Rows(i)("ID_T_HOLZSORTE").ToString, .DatumLieferVon = c_format.GetFirstDayOfWeek(vDateLief), .DatumLieferBis = c_format.GetLastDayOfWeek(vDateLief).AddDays(+1).AddMinutes(-1)})
 					End If
 				End If
 			Next

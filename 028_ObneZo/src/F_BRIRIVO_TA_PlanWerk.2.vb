@@ -213,6 +213,23 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
     End Sub
 
+    ' The three filters (transport means, transporter, wood type) narrow the same query; a change
+    ' after loading leaves edit mode and reloads the grids, as a new delivery interval does.
+    Private Sub adl()
+        If Not bolLoad Then
+            Me.EnableButtons(True)
+            Me.RefreshGrids()
+        End If
+    End Sub
+
+    Private Sub adn()
+        adl()
+    End Sub
+
+    Private Sub adp()
+        adl()
+    End Sub
+
     Private Sub uchHS_ValueDataSource() Handles uchHS.ValueDataSource
         Dim cCmd = " SELECT T_HOLZSORTE.ID, T_HOLZSORTE.KURZ,T_HOLZSORTE.LANG   " &
                    "FROM T_HOLZSORTE  " &

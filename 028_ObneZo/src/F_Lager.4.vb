@@ -9,6 +9,9 @@ Imports ObraBex
 Partial Public Class F_Lager
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
+    ' Line break that closes the "cannot be edited" message text (cZ: Zeilenumbruch).
+    Private Const cZ As String = vbCrLf
+
     Private Function OpenRowClick() As Object
         OpenRowClick = False
         ' An empty ID gives 0. A negative ID marks a stocktake row whose header ID is the negated

@@ -1371,9 +1371,9 @@ Partial Class F_StehProtokol
         Me.uctGeoLat.TabIndex = 10
         Me.uctGeoLat.TabStop = False
         Me.uctGeoLat.ValueCaption = ""
-        Me.uctGeoLat.ValueCaptionPosition = ObraBex.WfpCaptionPosition.NoLabel
+        Me.uctGeoLat.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.NoLabel
         Me.uctGeoLat.ValueCustomWidth = 160
-        Me.uctGeoLat.ValueEditorSize = ObraBex.WfpEditorSize.MiddleEdit
+        Me.uctGeoLat.ValueEditorSize = ObraBex.MidetorEditorSize.MiddleEdit
         Me.uctGeoLat.ValueLock = True
         Me.uctGeoLat.ValueMaxLenght = 2147483647
         '
@@ -1385,9 +1385,9 @@ Partial Class F_StehProtokol
         Me.uctGeoLong.TabIndex = 12
         Me.uctGeoLong.TabStop = False
         Me.uctGeoLong.ValueCaption = ""
-        Me.uctGeoLong.ValueCaptionPosition = ObraBex.WfpCaptionPosition.NoLabel
+        Me.uctGeoLong.ValueCaptionPosition = ObraBex.MidetorCaptionPosition.NoLabel
         Me.uctGeoLong.ValueCustomWidth = 160
-        Me.uctGeoLong.ValueEditorSize = ObraBex.WfpEditorSize.MiddleEdit
+        Me.uctGeoLong.ValueEditorSize = ObraBex.MidetorEditorSize.MiddleEdit
         Me.uctGeoLong.ValueLock = True
         Me.uctGeoLong.ValueMaxLenght = 2147483647
         '
@@ -1398,7 +1398,7 @@ Partial Class F_StehProtokol
         Me.uctGeoPositionLong.Name = "uctGeoPositionLong"
         Me.uctGeoPositionLong.TabIndex = 11
         Me.uctGeoPositionLong.ValueCaption = "Longit(WGS-84)$"
-        Me.uctGeoPositionLong.ValueEditorSize = ObraBex.WfpEditorSize.LargePill
+        Me.uctGeoPositionLong.ValueEditorSize = ObraBex.MidetorEditorSize.LargePill
         Me.uctGeoPositionLong.ValueMaxLenght = 2147483647
         '
         'uctGeoPositionLat
@@ -1408,7 +1408,7 @@ Partial Class F_StehProtokol
         Me.uctGeoPositionLat.Name = "uctGeoPositionLat"
         Me.uctGeoPositionLat.TabIndex = 9
         Me.uctGeoPositionLat.ValueCaption = "Latit(WGS-84)$"
-        Me.uctGeoPositionLat.ValueEditorSize = ObraBex.WfpEditorSize.LargePill
+        Me.uctGeoPositionLat.ValueEditorSize = ObraBex.MidetorEditorSize.LargePill
         Me.uctGeoPositionLat.ValueMaxLenght = 2147483647
         '
         'ucnBHD

@@ -11,6 +11,9 @@ Imports MidetorLocCore
 Partial Public Class ucBRIRIVO_ControlsAN
     Inherits DevExpress.XtraEditors.XtraUserControl
 
+        ' The kind of text "2864" is read as (the short texts, as in the sibling controls).
+        Private Const CONST_NSpache_D As Integer = C_LocColString.Kurz
+
         ''' <summary>
         ''' Must run before RefreshData, because it sets the ID_Kopf and IsVorlage that RefreshData
         ''' reads.

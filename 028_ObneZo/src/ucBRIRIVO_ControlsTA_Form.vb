@@ -10,6 +10,9 @@ Imports SoltaRo
 Partial Public Class ucBRIRIVO_ControlsTA
     Inherits DevExpress.XtraEditors.XtraUserControl
 
+    ' The kind of text the caption list below is read as (the short texts, as in the sibling controls).
+    Private Const iLanguage As Integer = C_LocColString.Kurz
+
     Public Sub Init(ByVal _ID_TransAuft As Integer, ByVal _IsVorlage As Boolean)
 
         ID_TransAuft = _ID_TransAuft

@@ -7,21 +7,17 @@ using DevExpress.XtraEditors.Controls;
 namespace DevExpress.XtraEditors.Repository
 {
     /// <summary>Items of a CheckedComboBoxEdit, given directly or made from DataSource by RefreshDataSource.</summary>
-    public class RepositoryItemCheckedComboBoxEdit : RepositoryItem
+    public class RepositoryItemCheckedComboBoxEdit : RepositoryItemPopupContainerEdit
     {
-        public RepositoryItemCheckedComboBoxEdit() { Items = new CheckedListBoxItemCollection(); Buttons = new EditorButtonCollection(); }
+        public RepositoryItemCheckedComboBoxEdit() { Items = new CheckedListBoxItemCollection(); }
         public event CloseUpEventHandler CloseUp;
         public CheckedListBoxItemCollection Items { get; private set; }
-        public EditorButtonCollection Buttons { get; private set; }
         public EditValueTypeCollection EditValueType { get; set; }
         public bool ShowButtons { get; set; } = true;
         public bool ShowPopupCloseButton { get; set; } = true;
         public object DataSource { get; set; }
         public string ValueMember { get; set; }
         public string DisplayMember { get; set; }
-        public string NullText { get; set; } = "";
-        public DevExpress.Utils.DefaultBoolean AllowNullInput { get; set; }
-        public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
 
         static object Member(object row, string name)
         {
@@ -45,7 +41,5 @@ namespace DevExpress.XtraEditors.Repository
 
         internal void RaiseCloseUp(object sender, CloseUpEventArgs e) { CloseUp?.Invoke(sender, e); }
         public bool SelectAllItemVisible { get; set; } = true;
-        public event EventHandler Popup;
-        internal void RaisePopup(object sender) { Popup?.Invoke(sender, EventArgs.Empty); }
     }
 }

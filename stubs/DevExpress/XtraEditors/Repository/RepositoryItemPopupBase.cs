@@ -13,6 +13,9 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.AppearanceObject AppearanceDropDown { get; } = new DevExpress.Utils.AppearanceObject();
         /// <summary>Raised before the drop-down opens and when it closes (by the editor that shows it).</summary>
         public event System.ComponentModel.CancelEventHandler BeforePopup;
+        /// <summary>Raised when the drop-down has opened.</summary>
+        public event EventHandler Popup;
+        internal void RaisePopup(object sender) { Popup?.Invoke(sender, EventArgs.Empty); }
         public event DevExpress.XtraEditors.Controls.ClosedEventHandler Closed;
         internal void RaiseBeforePopup(object sender, System.ComponentModel.CancelEventArgs e) { BeforePopup?.Invoke(sender, e); }
         internal void RaiseClosed(object sender, DevExpress.XtraEditors.Controls.ClosedEventArgs e) { Closed?.Invoke(sender, e); }
