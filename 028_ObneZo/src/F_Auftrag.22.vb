@@ -221,6 +221,10 @@ Partial Public Class F_Auftrag
         If lPoints.Count <> 0 Then
             ' An IDGeoPos of 0 means a new object. Every add handler passes 0.
             Dim CheckInsert As Boolean = (IDGeoPos = 0)
+            ' The order's link row and its geometry row; the first save of a new object creates both.
+            Dim geoPos As New GeoPositionData With {.IdGeoPosition = IDGeoPos, .IdAuftragKopf = ID_Auftrag_Kopf}
+            Dim getTypID As Func(Of String, Integer) = Function(t) geoPos.Get_ID(t)
+            Dim Save_GeoPosition As Func(Of String, Integer) = AddressOf geoPos.GEO_POSITION_SAVE
             Dim GeoP As New List(Of GeoPoint)
             For i = 0 To lPoints.Count - 1
                 GeoP.Add(New GeoPoint(lPoints(i).Latitude, lPoints(i).Longtitude))
@@ -316,9 +320,10 @@ Partial Public Class F_Auftrag
         bMidetorDel.ImageOptions.ImageKey = "actions_trash"
         bImage.ImageOptions.ImageKey = "loadimage"
 
-        AddHandler bImage.ItemClick, Sub(s, e1) C_Map.SaveImage(aTag)
-        AddHandler bMidetorPOI.ItemClick, Sub(s, e1) GeoObject_Change(aTag)
-        AddHandler bMidetorDel.ItemClick, Sub(s, e1) GeoObject_DelObject(aTag)
+        Dim h As New MarkerMenuHandler With {.Poi = aTag, .Marker = item, .Owner = Me}
+        AddHandler bImage.ItemClick, AddressOf h.ViewImage_ItemClick
+        AddHandler bMidetorPOI.ItemClick, AddressOf h.EditMarker_ItemClick
+        AddHandler bMidetorDel.ItemClick, AddressOf h.DeleteMarker_ItemClick
         ' Only picture markers offer saving their image.
         If aTag.IsImage Then mPop.AddItem(bImage)
         mPop.AddItem(bMidetorPOI)
@@ -336,8 +341,9 @@ Partial Public Class F_Auftrag
         Dim bMidetorDel As New BarButtonItem With {.Tag = "", .Caption = ColString("11"), .Enabled = bbiBearbeiten.Enabled}
         bMidetorPOI.ImageOptions.ImageKey = "actions_edit"
         bMidetorDel.ImageOptions.ImageKey = "actions_trash"
-        AddHandler bMidetorPOI.ItemClick, Sub(s, e1) GeoObject_Change(aTag)
-        AddHandler bMidetorDel.ItemClick, Sub(s, e1) GeoObject_DelObject(aTag)
+        Dim h As New RouteMenuHandler With {.Poi = aTag, .Route = item, .Owner = Me}
+        AddHandler bMidetorPOI.ItemClick, AddressOf h.EditRoute_ItemClick
+        AddHandler bMidetorDel.ItemClick, AddressOf h.DeleteRoute_ItemClick
         mPop.AddItem(bMidetorPOI)
         mPop.AddItem(bMidetorDel)
         mPop.ShowPopup(MousePosition)
@@ -353,8 +359,9 @@ Partial Public Class F_Auftrag
         bMidetorPOI.ImageOptions.ImageKey = "actions_edit"
         bMidetorDel.ImageOptions.ImageKey = "actions_trash"
         Dim aTag As GeoTagPOI = item.Tag
-        AddHandler bMidetorPOI.ItemClick, Sub(s, e1) GeoObject_Change(aTag)
-        AddHandler bMidetorDel.ItemClick, Sub(s, e1) GeoObject_DelObject(aTag)
+        Dim h As New PolygonMenuHandler With {.Poi = aTag, .Polygon = item, .Owner = Me}
+        AddHandler bMidetorPOI.ItemClick, AddressOf h.EditPolygon_ItemClick
+        AddHandler bMidetorDel.ItemClick, AddressOf h.DeletePolygon_ItemClick
         mPop.AddItem(bMidetorPOI)
         mPop.AddItem(bMidetorDel)
         mPop.ShowPopup(MousePosition)

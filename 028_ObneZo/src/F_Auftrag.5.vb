@@ -235,6 +235,11 @@ Partial Public Class F_Auftrag
       AddHandler ucMap.Map_ProviderChanged, AddressOf C_Map.SetUserMapProvider
    End Sub
 
+   ' The user's choice to show the map tooltips is kept for the next map.
+   Private Sub Map_ToolTipChanged()
+      C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
+   End Sub
+
    Private Function ExecuteCustomAddon(pAction As String) As Boolean
       Dim ret As Boolean = True
       ' For a new order (id 0) no add-on runs, and the result is True.
