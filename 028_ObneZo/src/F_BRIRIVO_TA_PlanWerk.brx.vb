@@ -43,17 +43,17 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
         Dim idHs As Integer = CInt("0" & uchHS.ValueID)
         Dim slot As Integer = CInt("0" & ucnTimeslot.Value)
         Dim dtBis As Date = GetDatumLieferBis()
-        Dim kopf As New List(Of SqlParameter) From {
+        ' A command keeps its parameters, so each statement gets new ones.
+        Dim kopf As Func(Of SqlParameter()) = Function() {
             New SqlParameter("HS", idHs), New SqlParameter("BIS", dtBis), New SqlParameter("JAHR", dtBis.Year),
             ParOrNull("VON_H", ucnBetriebTimeVon.Value), ParOrNull("BIS_H", ucnBetriebTimeBis.Value), ParOrNull("SLOT", ucnTimeslot.Value),
             New SqlParameter("U", LanviVo.C_SharedData.ID_User)}
-        Dim dtKopf As DataTable = C_Data.Table(
-            "DECLARE @K INT = (SELECT TOP 1 ID FROM SW_HARMONIEGRAMM_KOPF WHERE ID_T_HOLZSORTE = @HS AND KW = DATEPART(ISO_WEEK, @BIS) AND JAHR = @JAHR); " &
-            "IF @K IS NULL BEGIN INSERT INTO SW_HARMONIEGRAMM_KOPF (ID_T_HOLZSORTE, KW, JAHR, BETRIEBSZEIT_VON, BETRIEBSZEIT_BIS, ZEITFENSTER, DATUM, DATUM_ANDERUNG, ID_USERS, ID_USERS_ANDERUNG) " &
-            "VALUES (@HS, DATEPART(ISO_WEEK, @BIS), @JAHR, @VON_H, @BIS_H, @SLOT, GETDATE(), GETDATE(), @U, @U); SET @K = SCOPE_IDENTITY(); END " &
-            "ELSE UPDATE SW_HARMONIEGRAMM_KOPF SET BETRIEBSZEIT_VON = @VON_H, BETRIEBSZEIT_BIS = @BIS_H, ZEITFENSTER = @SLOT, DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG = @U WHERE ID = @K; " &
-            "SELECT @K ID", kopf.ToArray)
-        Dim idKopf As Integer = CInt(dtKopf.Rows(0)("ID"))
+        Const kopfWhere As String = " WHERE ID_T_HOLZSORTE = @HS AND KW = DATEPART(ISO_WEEK, @BIS) AND JAHR = @JAHR"
+        C_Data.ExecuteSQL(
+            "UPDATE SW_HARMONIEGRAMM_KOPF SET BETRIEBSZEIT_VON = @VON_H, BETRIEBSZEIT_BIS = @BIS_H, ZEITFENSTER = @SLOT, DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG = @U" & kopfWhere & "; " &
+            "IF @@ROWCOUNT = 0 INSERT INTO SW_HARMONIEGRAMM_KOPF (ID_T_HOLZSORTE, KW, JAHR, BETRIEBSZEIT_VON, BETRIEBSZEIT_BIS, ZEITFENSTER, DATUM, DATUM_ANDERUNG, ID_USERS, ID_USERS_ANDERUNG) " &
+            "VALUES (@HS, DATEPART(ISO_WEEK, @BIS), @JAHR, @VON_H, @BIS_H, @SLOT, GETDATE(), GETDATE(), @U, @U)", kopf())
+        Dim idKopf As Integer = CInt(C_Data.Table("SELECT TOP 1 ID FROM SW_HARMONIEGRAMM_KOPF" & kopfWhere & " ORDER BY ID", kopf()).Rows(0)("ID"))
 
         ' HARM holds loads (FUHREN) per transporter, HARM_PERCENT the shares (PROZENT) without one.
         For Each tbl As String In {"HARM", "HARM_PERCENT"}
