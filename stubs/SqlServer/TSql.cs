@@ -77,6 +77,10 @@ namespace Microsoft.Data.SqlClient
                 + "CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE "
                 + "FROM sqlite_master m, pragma_table_info(m.name) p WHERE m.type IN ('table', 'view'))", I);
             s = Regex.Replace(s, @"(\[dbo\]|\bdbo)\s*\.\s*", "", I);
+            // The database's function Split(list): one row a comma-separated item, in a column ID (whole numbers as numbers).
+            s = Regex.Replace(s, @"\bSplit\s*\(\s*([^()]+?)\s*\)", "(WITH RECURSIVE tsql_split(v, rest) AS (SELECT NULL, $1 || ',' UNION ALL "
+                + "SELECT trim(substr(rest, 1, instr(rest, ',') - 1)), substr(rest, instr(rest, ',') + 1) FROM tsql_split WHERE rest <> '') "
+                + "SELECT CASE WHEN CAST(v AS INTEGER) || '' = v THEN CAST(v AS INTEGER) ELSE v END AS ID FROM tsql_split WHERE v IS NOT NULL AND v <> '')", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.

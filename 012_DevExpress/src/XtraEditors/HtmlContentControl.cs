@@ -1,7 +1,9 @@
 #if DX_STANDIN
 // DX_STANDIN: the vendor's HTML renderer is not had; the control keeps its template and shows the template's text.
 namespace DevExpress.XtraEditors {
-    public class HtmlContentControl : System.Windows.Forms.Panel {
+    public class HtmlContentControl : System.Windows.Forms.Panel, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
         public HtmlContentControl() { Appearance = new DevExpress.Utils.AppearanceObject(); HtmlTemplate = new DevExpress.Utils.Html.HtmlTemplate(); AutoScroll = true; }
         public DevExpress.Utils.AppearanceObject Appearance { get; private set; }
         public DevExpress.Utils.Html.HtmlTemplate HtmlTemplate { get; private set; }

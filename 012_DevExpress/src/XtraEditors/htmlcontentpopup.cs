@@ -1,7 +1,9 @@
 #if DX_STANDIN
 // DX_STANDIN: the vendor's HTML renderer is not had; the popup is a borderless window with an HtmlContentControl that shows the template's text.
 namespace DevExpress.XtraEditors {
-    public class HtmlContentPopup : System.ComponentModel.Component {
+    public class HtmlContentPopup : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
         System.Windows.Forms.Form window;
         public HtmlContentPopup() { }
         public HtmlContentPopup(System.ComponentModel.IContainer container) { container?.Add(this); }

@@ -6,8 +6,10 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraEditors
 {
-    public class PanelControl : Panel
-    {
+    public class PanelControl : Panel, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
+
         DevExpress.XtraEditors.Controls.BorderStyles borderStyle;
         /// <summary>The library's border styles on the panel's own: Default and NoBorder draw none, Style3D a sunken one, the rest a line.</summary>
         public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle

@@ -18,7 +18,13 @@ namespace DevExpress.XtraNavBar
         public NavBarGroupControlContainer ControlContainer { get; set; }
         public bool Expanded { get; set; }
         public int GroupClientHeight { get; set; }
-        public NavBarGroupStyle GroupStyle { get; set; }
+        NavBarGroupStyle groupStyle;
+        /// <summary>A group of the ControlContainer style gets its container, as the library makes one for it.</summary>
+        public NavBarGroupStyle GroupStyle
+        {
+            get { return groupStyle; }
+            set { groupStyle = value; if (value == NavBarGroupStyle.ControlContainer && ControlContainer == null) ControlContainer = new NavBarGroupControlContainer(); }
+        }
         public bool NavigationPaneVisible { get; set; } = true;
         public object Tag { get; set; }
         public int SmallImageIndex { get; set; } = -1;

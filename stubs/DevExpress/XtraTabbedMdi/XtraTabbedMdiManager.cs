@@ -8,8 +8,10 @@ namespace DevExpress.XtraTabbedMdi
 {
     /// <summary>Keeps a page for every MDI child of MdiParent: a child shown adds a page (PageAdded), a child closed removes
     /// it (PageRemoved), the active child is the selected page (SelectedPageChanged). Tabs are not drawn; pages do not float.</summary>
-    public class XtraTabbedMdiManager : Component
+    public class XtraTabbedMdiManager : Component, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         Form mdiParent;
         XtraMdiTabPage selected;
         public XtraTabbedMdiManager() { }

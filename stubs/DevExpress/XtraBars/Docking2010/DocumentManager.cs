@@ -6,8 +6,10 @@ using DevExpress.XtraBars.Docking2010.Views;
 namespace DevExpress.XtraBars.Docking2010
 {
     /// <summary>The manager that widget documents belong to: its View is laid out in ContainerControl when that is shown.</summary>
-    public class DocumentManager : System.ComponentModel.Component
-    {
+    public class DocumentManager : System.ComponentModel.Component, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
+
         Control container;
         public DocumentManager() { }
         public DocumentManager(System.ComponentModel.IContainer container) { container?.Add(this); }

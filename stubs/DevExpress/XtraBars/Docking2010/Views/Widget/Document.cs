@@ -4,8 +4,10 @@ using System.Windows.Forms;
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
     /// <summary>A widget document: the control it shows in its cell of the view's table, maximized or not.</summary>
-    public class Document : BaseDocument
-    {
+    public class Document : BaseDocument, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
+
         public Document() { }
         public Document(System.ComponentModel.IContainer container) { container?.Add(this); }
         public Control MaximizedControl { get; set; }

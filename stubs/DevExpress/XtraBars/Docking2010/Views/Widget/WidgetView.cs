@@ -9,8 +9,10 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
     /// <summary>A view of widget documents: a TableLayoutPanel of Rows x Columns, each document's control (asked for by
     /// QueryControl) in a WidgetContainer at its RowIndex/ColumnIndex with its spans. Its layout is saved and restored as a small XML document.</summary>
-    public class WidgetView : BaseView
-    {
+    public class WidgetView : BaseView, System.ComponentModel.ISupportInitialize {
+        public void BeginInit() { }
+        public void EndInit() { }
+
         public WidgetView() { }
         public WidgetView(System.ComponentModel.IContainer container) : base(container) { }
         public List<ColumnDefinition> Columns { get; } = new List<ColumnDefinition>();
