@@ -20,7 +20,10 @@ Partial Public Class F_BM_SerienAnderung
         al = CheckRechnungIDs(al)
         If al.Count = 0 Then Exit Sub
 
-        Dim strTyp As String = C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = @ID", {C_Data.ParBindInt32("ID", IdT_KatAdress)}).Rows(0).Item(0).ToString
+        ' The address type of the outgoing invoice category tells customer from supplier, as in c_BM.AuswahlAdr.
+        Dim dtTyp As DataTable = C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = @ID", {C_Data.ParBindInt32("ID", IdT_KatAdress)})
+        If dtTyp.Rows.Count = 0 Then Exit Sub
+        Dim strTyp As String = dtTyp.Rows(0).Item(0).ToString
         Dim idAdr As String = ""
         Using AdrSearch As New F_Adresse_Suchen
             If Not AdrSearch.Run(bolReadOnly, idAdr, "ADR_" & strTyp & "_HELP", Text, C_SharedData.ID_ACL) OrElse CInt("0" & idAdr) = 0 Then Exit Sub

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' 028's time recording and machine book header on a fresh stand-in database (made from db/) in a temp folder.
+''' 028's time recording, machine book header and series change of notices on a fresh stand-in database (made from db/) in a temp folder.
 ''' </summary>
 Public Class ObneZoBmTests
     Inherits FreshDatabaseTest
@@ -63,6 +63,34 @@ Public Class ObneZoBmTests
         Assert.Equal(1, CInt(t.Rows(0)("ID_T_LIEFERART")))
         Assert.Equal(1, CInt(t.Rows(0)("ID_ACL")))
         Assert.Equal("Halde Nord", t.Rows(0)("FREITEXT1").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub F_BM_SerienAnderung_NurUbersicht_SetsTheFlagOnEachSelectedNotice()
+        For Each n In {"BM-1", "BM-2", "BM-3"}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'" & n & "', 1)")
+        Next
+        Dim failure As Exception = Nothing
+        Using f As New Global.ObneZo.F_BM_SerienAnderung()
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_BM_SerienAnderung).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        ' Notices 1 and 3 ticked, 2 not.
+                        For Each r As System.Data.DataRow In CType(m("gcMain").DataSource, System.Data.DataTable).Rows
+                            r("AUSWAHL") = CInt(r("ID")) <> 2
+                        Next
+                        m("bbiNurUbersicht").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            Assert.True(f.Run(False, "1,2,3"))
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim t = DorlaVex.C_Data.Table("SELECT ID, DRUCK_NUR_UBERSICH FROM BM_KOPF ORDER BY ID")
+        Assert.Equal({True, False, True}, t.Rows.Cast(Of System.Data.DataRow).Select(Function(r) CBool(r("DRUCK_NUR_UBERSICH"))).ToArray())
     End Sub
 
 End Class
