@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(CustPolterToolTip) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -263,6 +263,21 @@ namespace Microsoft.Data.SqlClient
                 var m = System.Text.RegularExpressions.Regex.Match(Text(a[0]) ?? "", @"^\s*SRID=(\d+);");
                 return m.Success ? (object)long.Parse(m.Groups[1].Value) : DBNull.Value;
             }
+        }
+
+        /// <summary>tsql_geo_wkt(wkt): the WKT text without its SRID=n; prefix (STAsText; STAsBinary gives the text, too).</summary>
+        [SqliteFunction(Name = "tsql_geo_wkt", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GeoWkt : SqliteFunction
+        {
+            public override object Invoke(object[] a) =>
+                Text(a[0]) == null ? DBNull.Value : (object)System.Text.RegularExpressions.Regex.Replace(Text(a[0]), @"^\s*SRID=\d+;", "");
+        }
+
+        /// <summary>cust_f_wfp_GetPolterToolTip(id, typ): a customer's own text for a pile's tooltip; a fresh database has none (NULL).</summary>
+        [SqliteFunction(Name = "cust_f_wfp_GetPolterToolTip", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class CustPolterToolTip : SqliteFunction
+        {
+            public override object Invoke(object[] a) => DBNull.Value;
         }
     }
 }

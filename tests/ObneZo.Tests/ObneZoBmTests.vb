@@ -65,4 +65,32 @@ Public Class ObneZoBmTests
         Assert.Equal("Halde Nord", t.Rows(0)("FREITEXT1").ToString)
     End Sub
 
+    <Fact>
+    Public Sub F_BM_Map_SaveImage_OnTheOverview_StoresTheNoticesMap_AndRunReportsTheChange()
+        Dim id As Integer = DorlaVex.C_Data.Table("wfp_BM_KOPF_INS", New Microsoft.Data.SqlClient.SqlParameter() {
+            DorlaVex.C_Data.ParBindInt32("ID_ACL", 1), DorlaVex.C_Data.ParBindInt32("ID_USERS", 1)}).Rows(0).Item(0)
+        Dim failure As Exception = Nothing
+        Dim changed As Boolean
+        ' The map control needs an entry assembly, as ZenroRaTests gives the runner's domain one.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        ' As F_BM's MapKarteErtellen opens it, on the overview tab: the map as shown is stored as the notice's map.
+        Using f As New Global.ObneZo.F_BM_Map(True)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        CType(GetType(Global.ObneZo.F_BM_Map).GetProperty("bbiSaveImage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            changed = f.Run(id, True)
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(changed)
+        Dim karte = DorlaVex.C_Data.Table("SELECT KARTE FROM BM_KOPF WHERE ID = " & id).Rows(0)("KARTE")
+        Assert.IsType(Of Byte())(karte)
+        Assert.True(CType(karte, Byte()).Length > 0)
+    End Sub
+
 End Class
