@@ -66,29 +66,38 @@ Public Class ObneZoBmTests
     End Sub
 
     <Fact>
-    Public Sub F_BM_Map_SaveImage_OnTheOverview_StoresTheNoticesMap_AndRunReportsTheChange()
+    Public Sub F_BM_Map_SaveImage_WithAPileFocused_StoresThePilesMap_AndRunReportsTheChange()
         Dim id As Integer = DorlaVex.C_Data.Table("wfp_BM_KOPF_INS", New Microsoft.Data.SqlClient.SqlParameter() {
             DorlaVex.C_Data.ParBindInt32("ID_ACL", 1), DorlaVex.C_Data.ParBindInt32("ID_USERS", 1)}).Rows(0).Item(0)
-        Dim failure As Exception = Nothing
-        Dim changed As Boolean
+        ' One pile with a position, on the notice through its HAB row.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (14.45 48.14)')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO POLTER (NUMMER, ID_GEO_POSITION) VALUES (N'P-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 12.5, 12.5)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, " & id & ")")
         ' The map control needs an entry assembly, as ZenroRaTests gives the runner's domain one.
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
-        ' As F_BM's MapKarteErtellen opens it, on the overview tab: the map as shown is stored as the notice's map.
+        Dim failure As Exception = Nothing
+        Dim changed As Boolean
+        ' As F_BM's MapKarteErtellen opens it, on the piles' tab: the map as shown is stored as the focused pile's map.
         Using f As New Global.ObneZo.F_BM_Map(True)
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_BM_Map).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
             AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
                 Sub()
                     Try
-                        CType(GetType(Global.ObneZo.F_BM_Map).GetProperty("bbiSaveImage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                        m("gvItems").FocusedRowHandle = 0
+                        m("bbiSaveImage").PerformClick()
+                        Assert.NotNull(m("peImgPreview").EditValue)
                     Catch ex As Exception
                         failure = ex
                     End Try
                     f.Close()
                 End Sub))
-            changed = f.Run(id, True)
+            changed = f.Run(id, False)
         End Using
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.True(changed)
-        Dim karte = DorlaVex.C_Data.Table("SELECT KARTE FROM BM_KOPF WHERE ID = " & id).Rows(0)("KARTE")
+        Dim karte = DorlaVex.C_Data.Table("SELECT BM_KARTE FROM POLTER WHERE ID = 1").Rows(0)("BM_KARTE")
         Assert.IsType(Of Byte())(karte)
         Assert.True(CType(karte, Byte()).Length > 0)
     End Sub

@@ -25,7 +25,12 @@ namespace DevExpress.XtraEditors
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>
         public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
-        public object EditValue { get { return Image; } set { Image = value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); } }
+        /// <summary>An image, or the bytes of one (as a database column gives them).</summary>
+        public object EditValue
+        {
+            get { return Image; }
+            set { Image = value is byte[] b && b.Length > 0 ? Image.FromStream(new System.IO.MemoryStream(b)) : value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); }
+        }
         System.Windows.Forms.ToolTip toolTip;
         string toolTipText = "";
         /// <summary>The text shown when the mouse rests on the picture.</summary>
