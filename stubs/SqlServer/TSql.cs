@@ -93,6 +93,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.ST(X|Y)\b", "tsql_geo_coord($1,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STSrid\b", "tsql_geo_srid($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STAs(Text|Binary)\s*\(\s*\)", "tsql_geo_wkt($1)", I);
+            s = Regex.Replace(s, @"\bgeometry::ST(Geom|Poly)FromText\s*\(", "tsql_geo_fromtext(", I);
+            s = Regex.Replace(s, @"\)\s*\.MakeValid\(\)", ")", I);
             s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
             s = Regex.Replace(s, @"\bCONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_convert('$1',", I);
             s = Regex.Replace(s, @"\b(DATEADD|DATEDIFF|DATEPART)\s*\(\s*([A-Za-z_]+)\s*,", m => "tsql_" + m.Groups[1].Value.ToLowerInvariant() + "('" + m.Groups[2].Value + "',", I);

@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(CustPolterToolTip) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -271,6 +271,13 @@ namespace Microsoft.Data.SqlClient
         {
             public override object Invoke(object[] a) =>
                 Text(a[0]) == null ? DBNull.Value : (object)System.Text.RegularExpressions.Regex.Replace(Text(a[0]), @"^\s*SRID=\d+;", "");
+        }
+
+        /// <summary>tsql_geo_fromtext(wkt, srid): geometry::STGeomFromText/STPolyFromText, kept as SRID=n;WKT.</summary>
+        [SqliteFunction(Name = "tsql_geo_fromtext", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class GeoFromText : SqliteFunction
+        {
+            public override object Invoke(object[] a) => Text(a[0]) == null ? DBNull.Value : (object)("SRID=" + Text(a[1]) + ";" + Text(a[0]));
         }
 
         /// <summary>cust_f_wfp_GetPolterToolTip(id, typ): a customer's own text for a pile's tooltip; a fresh database has none (NULL).</summary>
