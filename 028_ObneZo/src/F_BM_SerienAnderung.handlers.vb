@@ -81,6 +81,32 @@ Partial Public Class F_BM_SerienAnderung
     End Sub
 
     ''' <summary>
+    ''' The header data of all selected unlocked notices without invoiced timber at once, as F_Rech_AutomAbrech does for
+    ''' invoices: ucKopfBM_edit with their IDs shows what they share, and the fields set are written to each of them.
+    ''' </summary>
+    Private Sub bbiKopfdaten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiKopfdaten.ItemClick
+        If bolReadOnly Then
+            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
+            Exit Sub
+        End If
+        Dim al As List(Of Integer) = GetSelectedIDs()
+        If al.Count = 0 Then Exit Sub
+        al = CheckRechnungIDs(al)
+        If al.Count = 0 Then Exit Sub
+
+        ' Hosted as a wizard page: a form around it, which Cancel closes.
+        Dim uc As New ucKopfBM_edit(True)
+        uc.IDs = New ArrayList(al)
+        uc.Run(0, False, True, False)
+        ShowUserControlForm(uc, WfpLocCore.C_Loc.LoadColString(0, "697")("697") & StrDup(10, " ") & Text, True)
+        If uc.IsChanged Then
+            bolChange = True
+            RefreshGrid()
+        End If
+        uc.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Sets "print only the overview map" (F_BM's bciNurUbersicht) on each selected notice.
     ''' </summary>
     Private Sub bbiNurUbersicht_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiNurUbersicht.ItemClick

@@ -41,6 +41,16 @@ Partial Public Class ucKopfBM_edit
     End Property
 
     ''' <summary>
+    ''' The notices whose header is changed at once (series change, as ucKopf_edit.IDs for invoices); set before Run.
+    ''' </summary>
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)>
+    Public WriteOnly Property IDs As ArrayList
+        Set(value As ArrayList)
+            alID = value
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Loads the header of the notice (BM_KOPF) for viewing, or for editing when _bolEdit is set.
     ''' A new notice (_bolNew) gets the defaults in the fields that are still empty.
     ''' </summary>
@@ -53,7 +63,7 @@ Partial Public Class ucKopfBM_edit
         bolLoad = False
 
         ValueData()
-        If (Not _bolEdit) Or bolNew Then RefreshData()
+        If (Not _bolEdit) Or bolNew Or alID.Count <> 0 Then RefreshData()
 
         If bolNew Then
             If Me.ucdDatum.Value = "" Then Me.ucdDatum.Value = DateTime.Now
@@ -104,10 +114,17 @@ Partial Public Class ucKopfBM_edit
         Dim table As DataTable
         Dim r As DataRow
 
-        table = C_Data.Table("wfp_BM_KOPF_SEL", New SqlParameter() {C_Data.ParBindInt32("ID_BM_KOPF", ID_BM_Kopf)})
+        table = C_Data.Table("wfp_BM_KOPF_SEL", New SqlParameter() {C_Data.ParBindInt32("ID_BM_KOPF", If(alID.Count = 0, ID_BM_Kopf, alID(0)))})
         ' If the notice does not exist, all controls keep their current values.
         If table.Rows.Count = 0 Then Exit Sub
         r = table.Rows(0)
+        ' With several notices (alID) the first one is shown; a column that differs in any other is left empty.
+        For i As Integer = 1 To alID.Count - 1
+            Dim dy As DataRow = C_Data.Table("wfp_BM_KOPF_SEL", New SqlParameter() {C_Data.ParBindInt32("ID_BM_KOPF", alID(i))}).Rows(0)
+            For j As Integer = 0 To dy.Table.Columns.Count - 1
+                If dy(j).ToString <> r(j).ToString Then r(j) = DBNull.Value
+            Next
+        Next
 
         bolLoad = True
         Me.uctName.Value = r.Item("NAME").ToString
@@ -206,14 +223,15 @@ Partial Public Class ucKopfBM_edit
     End Sub
 
     Private Sub bbiSpeichern_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
-        ' Neither table is written unless the required-field check passes.
-        If LanviVo.C_Layout.RequiredCheckDX("", gcForm) Then
-
-            LanviVo.C_Layout.ExecuteFormatSQL("BM_KOPF", "ID", ID_BM_Kopf,
+        ' Neither table is written unless the required-field check passes (not checked for several notices, as in ucKopf_edit).
+        If alID.Count > 1 OrElse LanviVo.C_Layout.RequiredCheckDX("", gcForm) Then
+            ' Several notices (alID) are updated together: IN list of their IDs; a new notice's ID comes back in strID.
+            Dim strID As String = If(alID.Count = 0, CStr(ID_BM_Kopf), Join(alID.ToArray, ","))
+            LanviVo.C_Layout.ExecuteFormatSQL("BM_KOPF", "ID", strID, NurGesetzte(
                                       New Object(,) _
                                       {{"ID_USERS_ANDERUNG", C_SharedData.ID_User},
                                        {"DATUM_ANDERUNG", "GETDATE()"},
-                                       {"NAME", uctName},
+                                       {IIf(alID.Count = 0, "NAME", ""), uctName},
                                        {"DATUM", ucdDatum},
                                        {"KAUFNUMMER", uctKaufnummer},
                                        {"DATUM_ABFUHR_VON", ucdAbfuhrVon},
@@ -225,16 +243,17 @@ Partial Public Class ucKopfBM_edit
                                        {"ID_ADR_ANSPP", uchAdrAnsprechPartner},
                                        {"ID_ADR_ANSPP_LIEFER", uchAdrAnsppLiefer},
                                        {"BEMERKUNG_INTERN", ucrBemerkungIntern},
-                                       {"BEMERKUNG_EXTERN", ucrBemerkungExtern}})
+                                       {"BEMERKUNG_EXTERN", ucrBemerkungExtern}}))
+            If alID.Count = 0 Then ID_BM_Kopf = strID
 
             ' The free fields and relation slots are in a separate table keyed by ID_BM_KOPF.
-            LanviVo.C_Layout.ExecuteFormatSQL("BM_KOPF_FREE", "ID_BM_KOPF", ID_BM_Kopf,
+            LanviVo.C_Layout.ExecuteFormatSQL("BM_KOPF_FREE", "ID_BM_KOPF", strID, NurGesetzte(
                                       New Object(,) _
                                       {{"FREIDATUM1", ucdFreiDatum1}, {"FREIDATUM2", ucdFreiDatum2}, {"FREIDATUM3", ucdFreiDatum3}, {"FREIDATUM4", ucdFreiDatum4}, {"FREIDATUM5", ucdFreiDatum5},
                                        {"FREITEXT1", uctFreiText1}, {"FREITEXT2", uctFreiText2}, {"FREITEXT3", uctFreiText3}, {"FREITEXT4", uctFreiText4}, {"FREITEXT5", uctFreiText5},
                                        {"FREINUM1", ucnFreiNum1}, {"FREINUM2", ucnFreiNum2}, {"FREINUM3", ucnFreiNum3}, {"FREINUM4", ucnFreiNum4}, {"FREINUM5", ucnFreiNum5},
                                        {"FREICHECK1", uccFreiCheck1}, {"FREICHECK2", uccFreiCheck2}, {"FREICHECK3", uccFreiCheck3}, {"FREICHECK4", uccFreiCheck4}, {"FREICHECK5", uccFreiCheck5},
-                                       {"ID_T_RELTABLE1", uchRelTable1}, {"ID_T_RELTABLE2", uchRelTable2}, {"ID_T_RELTABLE3", uchRelTable3}, {"ID_T_RELTABLE4", uchRelTable4}, {"ID_T_RELTABLE5", uchRelTable5}})
+                                       {"ID_T_RELTABLE1", uchRelTable1}, {"ID_T_RELTABLE2", uchRelTable2}, {"ID_T_RELTABLE3", uchRelTable3}, {"ID_T_RELTABLE4", uchRelTable4}, {"ID_T_RELTABLE5", uchRelTable5}}))
 
             ' The return value and change flag tell the caller that the notice was saved.
             ReturnValue = ID_BM_Kopf
@@ -243,6 +262,24 @@ Partial Public Class ucKopfBM_edit
             OnWizzardStepCompleted(Me, True)
         End If
     End Sub
+
+    ''' <summary>
+    ''' With several notices (alID) a field left empty is not written (its column name is cleared) and a checkbox only
+    ''' when ticked, as in ucKopf_edit; for one notice the fields pass unchanged.
+    ''' </summary>
+    Private Function NurGesetzte(fields As Object(,)) As Object(,)
+        For i As Integer = 0 To If(alID.Count = 0, -1, fields.GetUpperBound(0))
+            Dim uc As Object = fields(i, 1)
+            If TypeOf uc Is ObraBex.ucCheckbox Then
+                If Not uc.ValueChecked Then fields(i, 0) = ""
+            ElseIf TypeOf uc Is ObraBex.ucHelp Then
+                If uc.ValueID = "" Then fields(i, 0) = ""
+            ElseIf TypeOf uc Is Control AndAlso uc.Value = "" Then
+                fields(i, 0) = ""
+            End If
+        Next
+        Return fields
+    End Function
 
     '3  Next Step (Save and Next)
     Private Sub ucKopfBM_edit_OnGoNextStepWizard() Handles Me.OnGoNextStepWizard

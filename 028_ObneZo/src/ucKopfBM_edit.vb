@@ -57,7 +57,7 @@ Partial Public Class ucKopfBM_edit    'Dieses Formular wird ausschliesslich als 
     ''' <summary>
     ''' ArrayList stores elements as Object, so readers must cast each element back to its type.
     ''' </summary>
-    Private alID As ArrayList
+    Private alID As New ArrayList
 
     Private bolGoNextStepWizard As Boolean
 
