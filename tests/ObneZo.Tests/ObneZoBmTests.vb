@@ -66,6 +66,40 @@ Public Class ObneZoBmTests
     End Sub
 
     <Fact>
+    Public Sub ucKopfBM_edit_SeveralIDs_Save_WritesTheSetFieldToEachNotice_KeepsTheirOwnPurchaseNumbers()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_LIEFERART (KURZ, LANG) VALUES (N'FH', N'frei Halde')")
+        For Each n In {"1", "2"}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, KAUFNUMMER, ID_ACL) VALUES (N'BM-" & n & "', N'K-" & n & "', 1)")
+        Next
+        Dim failure As Exception = Nothing
+        ' As F_BM_SerienAnderung's bbiKopfdaten opens it.
+        Dim uc As New Global.ObneZo.ucKopfBM_edit(True)
+        Using f As New DevExpress.XtraEditors.XtraForm()
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.ucKopfBM_edit).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc)
+            uc.IDs = New ArrayList From {1, 2}
+            uc.Run(0, False, True, False)
+            f.Controls.Add(uc)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Assert.Equal("", m("uctKaufnummer").Value) ' differs between the two
+                        m("uchLieferart").ValueID = "1"
+                        m("bbiSpeichern").PerformClick()
+                        Assert.True(uc.IsChanged)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            f.ShowDialog()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim t = DorlaVex.C_Data.Table("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID")
+        Assert.Equal({"K-1|1", "K-2|1"}, t.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("KAUFNUMMER").ToString & "|" & r("ID_T_LIEFERART").ToString).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub F_BM_SerienAnderung_NurUbersicht_SetsTheFlagOnEachSelectedNotice()
         For Each n In {"BM-1", "BM-2", "BM-3"}
             DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'" & n & "', 1)")
