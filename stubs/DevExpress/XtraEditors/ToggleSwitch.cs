@@ -17,6 +17,8 @@ namespace DevExpress.XtraEditors
         /// <summary>A read-only switch keeps its state: the user can't toggle it.</summary>
         public bool ReadOnly { get { return !AutoCheck; } set { AutoCheck = !value; } }
         public object MenuManager { get; set; }
+        /// <summary>The data the designer binds the switch to (the task's completion date).</summary>
+        public object DataContext { get; set; }
         public object StyleController { get; set; }
         public object EditValue { get { return IsOn; } set { IsOn = value is bool b && b; } }
         protected override void OnCheckedChanged(EventArgs e)

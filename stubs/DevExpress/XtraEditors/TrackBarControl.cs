@@ -8,9 +8,13 @@ using DevExpress.XtraEditors.Repository;
 namespace DevExpress.XtraEditors
 {
     /// <summary>A TrackBar whose EditValue follows its Value; Properties keep the range.</summary>
-    public class TrackBarControl : TrackBar
+    public class TrackBarControl : TrackBar, ISupportInitialize
     {
         object editValue;
+        bool initializing;
+        /// <summary>Between the designer's BeginInit and EndInit no EditValueChanged is raised.</summary>
+        void ISupportInitialize.BeginInit() { initializing = true; BeginInit(); }
+        void ISupportInitialize.EndInit() { EndInit(); initializing = false; }
         public TrackBarControl() { Properties = new RepositoryItemTrackBar(this); editValue = Value; }
         public object MenuManager { get; set; }
         public event EventHandler EditValueChanged;
@@ -33,7 +37,7 @@ namespace DevExpress.XtraEditors
                     int v = Convert.ToInt32(value);
                     Value = Math.Max(Minimum, Math.Min(Maximum, v));
                 }
-                EditValueChanged?.Invoke(this, EventArgs.Empty);
+                if (!initializing) EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
         protected override void OnValueChanged(EventArgs e)

@@ -60,7 +60,7 @@ namespace DevExpress.XtraGrid
                 if (value == null) return;
                 value.GridControl = this;
                 if (!Views.Contains(value)) Views.Insert(0, value);
-                value.OnDataSourceChanged();
+                if (dataSource != null) value.OnDataSourceChanged();
                 RefreshView();
             }
         }
