@@ -6,18 +6,25 @@ Imports CalneRio
 Partial Public Class F_BM_SerienAnderung
 
     ''' <summary>
+    ''' The selected notices a series change may touch: none when the form is read-only (FE-G1-25); with
+    ''' pOhneRechnung those with invoiced timber dropped (CheckRechnungIDs).
+    ''' </summary>
+    Private Function SelectedForChange(pOhneRechnung As Boolean) As List(Of Integer)
+        If bolReadOnly Then
+            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
+            Return New List(Of Integer)
+        End If
+        Dim al As List(Of Integer) = GetSelectedIDs()
+        Return If(pOhneRechnung AndAlso al.Count > 0, CheckRechnungIDs(al), al)
+    End Function
+
+    ''' <summary>
     ''' One customer for all selected notices that have no invoiced timber (CheckRechnungIDs), chosen in the address
     ''' search that c_BM.AuswahlAdr opens for one notice; c_BM.UpdateAdrKunde writes it to each notice and its piles
     ''' (and drops a contract of another customer). The contract is then chosen per notice with bbiVertrag.
     ''' </summary>
     Private Sub bbiKunde_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiKunde.ItemClick
-        If bolReadOnly Then
-            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
-            Exit Sub
-        End If
-        Dim al As List(Of Integer) = GetSelectedIDs()
-        If al.Count = 0 Then Exit Sub
-        al = CheckRechnungIDs(al)
+        Dim al As List(Of Integer) = SelectedForChange(True)
         If al.Count = 0 Then Exit Sub
 
         ' The address type of the outgoing invoice category tells customer from supplier, as in c_BM.AuswahlAdr.
@@ -39,11 +46,7 @@ Partial Public Class F_BM_SerienAnderung
     ''' One carrier for all selected notices, from the address search of the header's carrier field (ucKopfBM_edit).
     ''' </summary>
     Private Sub bbiFrachter_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiFrachter.ItemClick
-        If bolReadOnly Then
-            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
-            Exit Sub
-        End If
-        Dim al As List(Of Integer) = GetSelectedIDs()
+        Dim al As List(Of Integer) = SelectedForChange(False)
         If al.Count = 0 Then Exit Sub
 
         Dim idAdr As String = ""
@@ -63,13 +66,8 @@ Partial Public Class F_BM_SerienAnderung
     ''' depends on the notice's customer); delivery type, HAB type and contact then follow the contract.
     ''' </summary>
     Private Sub bbiVertrag_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiVertrag.ItemClick
-        If bolReadOnly Then
-            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
-            Exit Sub
-        End If
-        Dim al As List(Of Integer) = GetSelectedIDs()
+        Dim al As List(Of Integer) = SelectedForChange(True)
         If al.Count = 0 Then Exit Sub
-        al = CheckRechnungIDs(al)
         For Each id As Integer In al
             If c_BM.AuswahlVertrag(Me, id, "", True) Then
                 C_Data.ExecuteSQL("UPDATE BM_KOPF SET BM_KOPF.ID_T_LIEFERART = VERTRAG_KOPF.ID_T_LIEFERART, BM_KOPF.ID_T_HABART = VERTRAG_KOPF.ID_T_HABART, BM_KOPF.ID_ADR_ANSPP = VERTRAG_KOPF.ID_ADR_ANSPP_WB" &
@@ -85,13 +83,7 @@ Partial Public Class F_BM_SerienAnderung
     ''' invoices: ucKopfBM_edit with their IDs shows what they share, and the fields set are written to each of them.
     ''' </summary>
     Private Sub bbiKopfdaten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiKopfdaten.ItemClick
-        If bolReadOnly Then
-            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
-            Exit Sub
-        End If
-        Dim al As List(Of Integer) = GetSelectedIDs()
-        If al.Count = 0 Then Exit Sub
-        al = CheckRechnungIDs(al)
+        Dim al As List(Of Integer) = SelectedForChange(True)
         If al.Count = 0 Then Exit Sub
 
         ' Hosted as a wizard page: a form around it, which Cancel closes.
@@ -110,11 +102,7 @@ Partial Public Class F_BM_SerienAnderung
     ''' Sets "print only the overview map" (F_BM's bciNurUbersicht) on each selected notice.
     ''' </summary>
     Private Sub bbiNurUbersicht_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiNurUbersicht.ItemClick
-        If bolReadOnly Then
-            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Stopp, "", "")
-            Exit Sub
-        End If
-        Dim al As List(Of Integer) = GetSelectedIDs()
+        Dim al As List(Of Integer) = SelectedForChange(False)
         For Each id As Integer In al
             c_BM.SetBitUbersichtskarte(id, True)
         Next
