@@ -1,0 +1,40 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' 028's timber entry form F_HAB on a fresh stand-in database (made from db/) in a temp folder.
+''' </summary>
+Public Class ObneZoHabTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("obnezo-hab-")
+    End Sub
+
+    <Fact>
+    Public Sub F_HAB_NewHeader_Save_WritesTheHeader()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        Dim failure As Exception = Nothing
+        Using host As New DevExpress.XtraEditors.XtraForm()
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Dim f As Global.ObneZo.F_HAB = Nothing
+                    Try
+                        f = New Global.ObneZo.F_HAB()
+                        f.Run(0, False)
+                        Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_HAB).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
+                        m("bbiSpeichern").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    If f IsNot Nothing Then f.Close()
+                    host.Close()
+                End Sub))
+            host.ShowDialog()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim t = DorlaVex.C_Data.Table("SELECT HAB_KOPF.NAME, HAB_KOPF_DEF.ID FROM HAB_KOPF LEFT JOIN HAB_KOPF_DEF ON HAB_KOPF_DEF.ID_HAB_KOPF = HAB_KOPF.ID")
+        Assert.Equal(1, t.Rows.Count)
+    End Sub
+End Class
