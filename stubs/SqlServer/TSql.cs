@@ -112,12 +112,31 @@ namespace Microsoft.Data.SqlClient
                 s = Regex.Replace(s, @"(?<=[\w""]\s+)\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", I);
                 s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
             }
+            s = TempTables(s, lits);
+            s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
             s = Regex.Replace(s, "\\+\\s*(\u0001\\d+\u0002)", "|| $1");
             if (s.Trim().Trim(';').Trim() == "") s = "SELECT 1 WHERE 0";
             return Unmask(s, lits);
+        }
+
+        /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>
+        private static string TempTables(string s, List<string> lits)
+        {
+            if (s.IndexOf('#') < 0) return s;
+            // OBJECT_ID('tempdb..#x'): whether the connection has that temp table (1 or NULL).
+            s = Regex.Replace(s, "\\bOBJECT_ID\\s*\\(\\s*\u0001(\\d+)\u0002\\s*\\)", m =>
+            {
+                var t = Regex.Match(lits[int.Parse(m.Groups[1].Value)], @"^N?'tempdb\.\w*\.#+(\w+)'$", I);
+                return t.Success ? "(SELECT 1 FROM sqlite_temp_master WHERE type = 'table' AND name = 'tsql_tmp_" + t.Groups[1].Value + "' COLLATE NOCASE)" : m.Value;
+            }, I);
+            s = Regex.Replace(s, @"\bIF\s+(\(SELECT 1 FROM sqlite_temp_master WHERE type = 'table' AND name = '\w+' COLLATE NOCASE\))\s+IS\s+NOT\s+NULL\s+DROP\s+TABLE\s+", "DROP TABLE IF EXISTS ", I);
+            s = Regex.Replace(s, @"\bCREATE\s+TABLE\s+(?=#)", "CREATE TEMP TABLE ", I);
+            // SELECT cols INTO #x FROM ...: CREATE TEMP TABLE #x AS SELECT cols FROM ...
+            s = Regex.Replace(s, @"(^|;)(\s*)SELECT\b((?:(?!;|\bINSERT\b|\bSELECT\b).)*?)\bINTO\s+(#+\w+)", "$1$2CREATE TEMP TABLE $4 AS SELECT$3", I | RegexOptions.Singleline);
+            return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");
         }
 
         /// <summary>SELECT TOP n ... becomes SELECT ... LIMIT n, at the end of the (sub)query.</summary>

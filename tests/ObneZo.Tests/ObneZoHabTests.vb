@@ -37,4 +37,15 @@ Public Class ObneZoHabTests
         Dim t = DorlaVex.C_Data.Table("SELECT HAB_KOPF.NAME, HAB_KOPF_DEF.ID FROM HAB_KOPF LEFT JOIN HAB_KOPF_DEF ON HAB_KOPF_DEF.ID_HAB_KOPF = HAB_KOPF.ID")
         Assert.Equal(1, t.Rows.Count)
     End Sub
+    <Fact>
+    Public Sub LosNeubildung_NoFreeLogs_WarnsAndDropsItsTempTable()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES ('Hieb 1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART) VALUES (1, 'H-1', 3)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)")
+
+        ' The only log is on a machine book: nothing to rebuild. A second run makes #LOS anew, so the first dropped it.
+        Assert.False(Global.ObneZo.c_hab.OnLosNeubildung_ItemClick(1, 3))
+        Assert.False(Global.ObneZo.c_hab.OnLosNeubildung_ItemClick(1, 3))
+        Assert.Contains("FE-GL-50", File.ReadAllText(Path.Combine(_dir, "messages.log")))
+    End Sub
 End Class
