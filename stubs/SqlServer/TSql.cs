@@ -113,6 +113,7 @@ namespace Microsoft.Data.SqlClient
                 s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
             }
             s = TempTables(s, lits);
+            s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
             // String concatenation with a literal on either side of +.
@@ -137,6 +138,38 @@ namespace Microsoft.Data.SqlClient
             // SELECT cols INTO #x FROM ...: CREATE TEMP TABLE #x AS SELECT cols FROM ...
             s = Regex.Replace(s, @"(^|;)(\s*)SELECT\b((?:(?!;|\bINSERT\b|\bSELECT\b).)*?)\bINTO\s+(#+\w+)", "$1$2CREATE TEMP TABLE $4 AS SELECT$3", I | RegexOptions.Singleline);
             return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");
+        }
+
+        /// <summary>STUFF((SELECT [DISTINCT] 'sep' + expr FROM ... FOR XML PATH(''), TYPE).value(...), 1, n, ''): the items joined
+        /// by sep, as SQLite's group_concat.</summary>
+        private static string StuffForXmlPath(string s)
+        {
+            var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*\\+\\s*", I);
+            var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*\\d+\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
+            Match m;
+            int from = 0;
+            while (from < s.Length && (m = head.Match(s, from)).Success)
+            {
+                int depth = 0, i = m.Index + m.Length, fromAt = -1, end = -1;
+                for (; i < s.Length && end < 0; i++)
+                {
+                    char c = s[i];
+                    if (c == '(') depth++;
+                    else if (c == ')') { if (depth == 0) break; depth--; }
+                    else if ((c == 'F' || c == 'f') && depth == 0 && fromAt < 0 && Regex.IsMatch(s.Substring(i), @"^FROM\b", I) && (i == 0 || !char.IsLetterOrDigit(s[i - 1]) && s[i - 1] != '_')) fromAt = i;
+                    else if ((c == 'F' || c == 'f') && depth == 0 && fromAt >= 0 && Regex.IsMatch(s.Substring(i), @"^FOR\s+XML\b", I)) end = i;
+                }
+                Match t = end < 0 ? Match.Empty : tail.Match(s.Substring(end));
+                if (end < 0 || !t.Success) { from = m.Index + m.Length; continue; }
+                string expr = s.Substring(m.Index + m.Length, fromAt - m.Index - m.Length).Trim(), rest = s.Substring(fromAt, end - fromAt).TrimEnd();
+                string sep = m.Groups[2].Value;
+                string repl = m.Groups[1].Success
+                    ? "(SELECT group_concat(tsql_v, " + sep + ") FROM (SELECT DISTINCT " + expr + " AS tsql_v " + rest + "))"
+                    : "(SELECT group_concat(" + expr + ", " + sep + ") " + rest + ")";
+                s = s.Substring(0, m.Index) + repl + s.Substring(end + t.Length);
+                from = m.Index + repl.Length;
+            }
+            return s;
         }
 
         /// <summary>SELECT TOP n ... becomes SELECT ... LIMIT n, at the end of the (sub)query.</summary>
