@@ -16,6 +16,9 @@ Public Class ObneZoHabTests
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
         Dim failure As Exception = Nothing
+        Dim userBefore As Integer = LanviVo.C_SharedData.ID_User, aclBefore As Integer = LanviVo.C_SharedData.ID_ACL
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
         Using host As New DevExpress.XtraEditors.XtraForm()
             AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
                 Sub()
@@ -31,7 +34,12 @@ Public Class ObneZoHabTests
                     If f IsNot Nothing Then f.Close()
                     host.Close()
                 End Sub))
-            host.ShowDialog()
+            Try
+                host.ShowDialog()
+            Finally
+                LanviVo.C_SharedData.ID_User = userBefore
+                LanviVo.C_SharedData.ID_ACL = aclBefore
+            End Try
         End Using
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Dim t = DorlaVex.C_Data.Table("SELECT HAB_KOPF.NAME, HAB_KOPF_DEF.ID FROM HAB_KOPF LEFT JOIN HAB_KOPF_DEF ON HAB_KOPF_DEF.ID_HAB_KOPF = HAB_KOPF.ID")
