@@ -12,39 +12,47 @@ Public Class ObneZoHabTests
     End Sub
 
     <Fact>
-    Public Sub F_HAB_NewHeader_Save_WritesTheHeader()
-        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
-        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+    Public Sub HabKopf_NewHeader_SaveData_WritesTheHeaderWithItsSettingsRow()
+        ' F_HAB's header page (ucControlsHabKopf) as F_HAB.Run and its save item drive it: Init, RefreshData, CheckData, SaveData.
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does: the list generators' own connection
         Dim failure As Exception = Nothing
+        Dim id As Integer = 0
         Dim userBefore As Integer = LanviVo.C_SharedData.ID_User, aclBefore As Integer = LanviVo.C_SharedData.ID_ACL
         LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
         LanviVo.C_SharedData.ID_ACL = 1
-        Using host As New DevExpress.XtraEditors.XtraForm()
-            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+        Dim uc As New Global.ObneZo.ucControlsHabKopf()
+        Using f As New DevExpress.XtraEditors.XtraForm()
+            f.Controls.Add(uc)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
                 Sub()
-                    Dim f As Global.ObneZo.F_HAB = Nothing
                     Try
-                        f = New Global.ObneZo.F_HAB()
-                        f.Run(0, False)
-                        Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_HAB).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
-                        m("bbiSpeichern").PerformClick()
+                        uc.Init()
+                        uc.IdHabKopf = 0
+                        uc.RefreshData()
+                        Dim uctName = GetType(Global.ObneZo.ucControlsHabKopf).GetProperty("uctName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc)
+                        uctName.Value = "Hieb 7"
+                        Assert.True(uc.CheckData())
+                        id = uc.SaveData()
                     Catch ex As Exception
                         failure = ex
                     End Try
-                    If f IsNot Nothing Then f.Close()
-                    host.Close()
+                    f.Close()
                 End Sub))
             Try
-                host.ShowDialog()
+                f.ShowDialog()
             Finally
                 LanviVo.C_SharedData.ID_User = userBefore
                 LanviVo.C_SharedData.ID_ACL = aclBefore
             End Try
         End Using
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
-        Dim t = DorlaVex.C_Data.Table("SELECT HAB_KOPF.NAME, HAB_KOPF_DEF.ID FROM HAB_KOPF LEFT JOIN HAB_KOPF_DEF ON HAB_KOPF_DEF.ID_HAB_KOPF = HAB_KOPF.ID")
+        Dim t = DorlaVex.C_Data.Table("SELECT HAB_KOPF.NAME, HAB_KOPF.ID_ACL, HAB_KOPF_DEF.ID AS ID_DEF FROM HAB_KOPF LEFT JOIN HAB_KOPF_DEF ON HAB_KOPF_DEF.ID_HAB_KOPF = HAB_KOPF.ID WHERE HAB_KOPF.ID = " & id)
         Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("Hieb 7", t.Rows(0)("NAME").ToString)
+        Assert.Equal(1, CInt(t.Rows(0)("ID_ACL")))
+        Assert.False(IsDBNull(t.Rows(0)("ID_DEF")))
     End Sub
+
     <Fact>
     Public Sub LosNeubildung_NoFreeLogs_WarnsAndDropsItsTempTable()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES ('Hieb 1', 1)")

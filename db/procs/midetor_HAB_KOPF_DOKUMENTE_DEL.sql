@@ -1,0 +1,2 @@
+-- midetor_HAB_KOPF_DOKUMENTE_DEL @ID: one document of a timber entry header.
+DELETE FROM HAB_KOPF_DOKUMENTE WHERE ID = @ID;
