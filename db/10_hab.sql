@@ -60,9 +60,6 @@ CREATE TABLE HAB_KOPF_KAT_ADRESS_HABART (ID INT IDENTITY(1,1) NOT NULL PRIMARY K
 GO
 ALTER TABLE POLTER ADD ID_HAB_KOPF INT NULL
 GO
--- A user's saved layout of a widget view (the pile tab's dashboard).
-ALTER TABLE POSITION ADD WIDGETVIEW VARBINARY(MAX) NULL
-GO
 -- Columns of the tables that the timber entry form and its tabs read (sort order, not-allowed and default flags, links).
 ALTER TABLE HAB ADD HAB_MANTEL_ID INT NULL
 GO
