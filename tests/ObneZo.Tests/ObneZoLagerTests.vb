@@ -1,0 +1,76 @@
+Imports Xunit
+
+''' <summary>
+''' 028's warehouse, goods invoices from orders/claims, funding and time recording on a fresh stand-in database (made from db/).
+''' </summary>
+Public Class ObneZoLagerTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("obnezo-lager-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+    End Sub
+
+    ''' <summary>Types pText into the field and leaves it, as a user does (the field's Validating check).</summary>
+    Private Shared Sub Typed(pField As Object, pText As String)
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        pField.GetType().GetProperty("txtValue", flags).GetValue(pField).Text = pText
+        Dim valid = pField.GetType().GetMethod("Valid", flags)
+        valid.Invoke(pField, If(valid.GetParameters().Length = 1, New Object() {True}, New Object() {False, ""}))
+    End Sub
+
+    ''' <summary>Runs pAct as the logged-in user 1 (ACL 1), as the program does after the login.</summary>
+    Private Shared Sub AsUser(pAct As Action)
+        Dim user As Integer = LanviVo.C_SharedData.ID_User, acl As Integer = LanviVo.C_SharedData.ID_ACL
+        LanviVo.C_SharedData.ID_User = 1 : LanviVo.C_SharedData.ID_ACL = 1
+        Try
+            pAct()
+        Finally
+            LanviVo.C_SharedData.ID_User = user : LanviVo.C_SharedData.ID_ACL = acl
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub F_Lager_Buchung_NewTransfer_Save_BooksOutOfTheSourceAndIntoTheStore()
+        For Each s In {"INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Quelle', 1)",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Ziel', 1)",
+                       "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
+                       "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (2, 1)",
+                       "INSERT INTO LAGERBUCHUNG_KOPF (ID_T_LAGER) VALUES (2)",
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim failure As Exception = Nothing, changed As Boolean
+        ' As F_Lager_Kopf's booking of store 2's header 1 from source store 1 opens it.
+        Using f As New Global.ObneZo.F_Lager_Buchung()
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_Lager_Buchung).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        m("bbiNeu").PerformClick()
+                        Typed(m("uchQualitat"), "Fichte")
+                        Typed(m("ucnMenge1"), "4")
+                        Assert.Equal("6.000", m("ucnLagerStand").Value)
+                        m("bbiSpeichern").PerformClick()
+                        Assert.Equal(1, m("gvLager").RowCount)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            AsUser(Sub() changed = f.Run(1, 2, 1, False))
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(changed)
+        Dim t = DorlaVex.C_Data.Table("SELECT Z.ID_T_LAGER, Z.MENGE_ZUGANG, Z.PREIS_EINH_ZUGANG, A.ID_T_LAGER LAGER_VON, A.MENGE_ABGANG, A.ID_T_WARENKATALOG_ABGANG, Z.DATUM_BUCHUNG" &
+                                      " FROM LAGERBUCHUNG_VON_ZU INNER JOIN LAGERBUCHUNG Z ON Z.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_ZU INNER JOIN LAGERBUCHUNG A ON A.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_VON")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(2, CInt(t.Rows(0)("ID_T_LAGER")))
+        Assert.Equal(4D, CDec(t.Rows(0)("MENGE_ZUGANG")))
+        Assert.Equal(5D, CDec(t.Rows(0)("PREIS_EINH_ZUGANG")))
+        Assert.Equal(1, CInt(t.Rows(0)("LAGER_VON")))
+        Assert.Equal(4D, CDec(t.Rows(0)("MENGE_ABGANG")))
+        Assert.Equal(Today, CDate(t.Rows(0)("DATUM_BUCHUNG")).Date)
+    End Sub
+End Class
