@@ -73,4 +73,38 @@ Public Class ObneZoLagerTests
         Assert.Equal(4D, CDec(t.Rows(0)("MENGE_ABGANG")))
         Assert.Equal(Today, CDate(t.Rows(0)("DATUM_BUCHUNG")).Date)
     End Sub
+    <Fact>
+    Public Sub F_Rech_Waren_Forderung_ListsTheProofsNotYetInvoiced_ReturnsTheCheckedOnes()
+        For Each s In {"INSERT INTO ADR_FOERDER (DIENSTLEISTER_SATZ) VALUES (12.5)",
+                       "INSERT INTO FOERDER_KOPF (NUMMER, ID_ADR_FOERDER, ID_ACL_ORG) VALUES (N'F-1', 1, 1)",
+                       "INSERT INTO T_FOERDER_MASSNAHME (KURZ, LANG) VALUES (N'PF', N'Pflanzung')",
+                       "INSERT INTO FORDER_TATIGKEITSNACHWEIS (ID_FORDER_KOPF, ID_T_FORDER_MASSNAHME, LEISTUNGSDATUM, MENGE, BEMERKUNG) VALUES (1, 1, '2026-03-02', 2, N'Nord')",
+                       "INSERT INTO FORDER_TATIGKEITSNACHWEIS (ID_FORDER_KOPF, ID_T_FORDER_MASSNAHME, LEISTUNGSDATUM, MENGE, BEMERKUNG) VALUES (1, 1, '2026-03-03', 3, N'Sued')",
+                       "INSERT INTO FORDER_TATIGKEITSNACHWEIS (ID_FORDER_KOPF, ID_T_FORDER_MASSNAHME, LEISTUNGSDATUM, MENGE, BEMERKUNG) VALUES (1, 1, '2026-03-04', 4, N'schon')",
+                       "INSERT INTO RECH_WAREN_FORDER_TATIGKEITSNACHWEIS (ID_RECH_WAREN, ID_FORDER_TATIGKEITSNACHWEIS) VALUES (9, 3)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim failure As Exception = Nothing, picked As ArrayList = Nothing
+        ' As F_Rech_Waren's bbiForderung opens it for invoice 1.
+        Using f As New Global.ObneZo.F_Rech_Waren_Forderung()
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_Rech_Waren_Forderung).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Dim measure = CType(m("tlAK"), DevExpress.XtraTreeList.TreeList).Nodes(0).Nodes(0)
+                        Assert.Equal(2, measure.Nodes.Count)
+                        Assert.True(measure.Nodes(1).Checked) ' all proofs come checked; the user unchecks the first
+                        measure.Nodes(0).Checked = False
+                        m("bbiAuswahl").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                        f.Close()
+                    End Try
+                End Sub))
+            AsUser(Sub() picked = f.Run(1))
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal(1, picked.Count)
+        Assert.Equal("2", picked(0)(0).ToString)
+    End Sub
 End Class

@@ -323,11 +323,12 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<CustomDrawNodeCellEventArgs> CustomDrawNodeCell;
         public event EventHandler<GetCustomNodeCellEditEventArgs> CustomNodeCellEditForEditing;
         public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
-        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (e.Node?.Tag is TreeListNode n) AfterCheckNode?.Invoke(this, new NodeEventArgs(n)); }
+        /// <summary>Before/AfterCheckNode come from the user's check (mouse, keyboard), not from Checked set in code.</summary>
+        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (e.Action != TreeViewAction.Unknown && e.Node?.Tag is TreeListNode n) AfterCheckNode?.Invoke(this, new NodeEventArgs(n)); }
         protected override void OnBeforeCheck(TreeViewCancelEventArgs e)
         {
             base.OnBeforeCheck(e);
-            if (!(e.Node?.Tag is TreeListNode n) || BeforeCheckNode == null) return;
+            if (e.Action == TreeViewAction.Unknown || !(e.Node?.Tag is TreeListNode n) || BeforeCheckNode == null) return;
             var a = new CheckNodeEventArgs(n); BeforeCheckNode(this, a); if (!a.CanCheck) e.Cancel = true;
         }
         protected override void OnBeforeExpand(TreeViewCancelEventArgs e)
