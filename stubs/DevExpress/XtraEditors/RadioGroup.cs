@@ -6,14 +6,16 @@ using DevExpress.XtraEditors.Repository;
 
 namespace DevExpress.XtraEditors
 {
-    /// <summary>A panel of radio buttons, one for each item of Properties.Items; EditValue is the checked item's value.</summary>
+    /// <summary>A panel of radio buttons, one for each item of Properties.Items; EditValue is the checked item's value.
+    /// An EditValue that no item has (yet) is kept, and items added later check the one that has it.</summary>
     public class RadioGroup : Panel
     {
         /// <summary>Properties.ReadOnly: the choice can't be changed.</summary>
         public bool ReadOnly { get => Properties.ReadOnly; set => Properties.ReadOnly = value; }
         int selectedIndex = -1;
         bool filling;
-        public RadioGroup() { Properties.Items.Changed += (s, e) => Fill(); }
+        object editValue;
+        public RadioGroup() { Properties.Items.Changed += (s, e) => { selectedIndex = Properties.Items.GetItemIndexByValue(editValue); Fill(); }; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public RepositoryItemRadioGroup Properties { get; } = new RepositoryItemRadioGroup();
         public object MenuManager { get; set; }
@@ -27,6 +29,7 @@ namespace DevExpress.XtraEditors
                 if (value < -1 || value >= Properties.Items.Count) value = -1;
                 if (value == selectedIndex) return;
                 selectedIndex = value;
+                editValue = value >= 0 ? Properties.Items[value].Value : null;
                 filling = true;
                 for (int i = 0; i < Controls.Count; i++) ((RadioButton)Controls[i]).Checked = i == value;
                 filling = false;
@@ -36,8 +39,20 @@ namespace DevExpress.XtraEditors
         }
         public object EditValue
         {
-            get { return selectedIndex >= 0 ? Properties.Items[selectedIndex].Value : null; }
-            set { SelectedIndex = Properties.Items.GetItemIndexByValue(value); }
+            get { return editValue; }
+            set
+            {
+                int index = Properties.Items.GetItemIndexByValue(value);
+                if (index < 0 && selectedIndex < 0)
+                {
+                    if (Equals(value, editValue)) return;
+                    editValue = value;
+                    EditValueChanged?.Invoke(this, EventArgs.Empty);
+                    return;
+                }
+                SelectedIndex = index;
+                if (index < 0) editValue = value;
+            }
         }
         void Fill()
         {

@@ -1,0 +1,2 @@
+-- wfp_TSP_RINDENABZUG_DEL @ID: deletes a bark deduction.
+DELETE FROM TSP_RINDENABZUG WHERE ID = @ID;
