@@ -46,6 +46,7 @@ namespace Microsoft.Data.SqlClient
             // A batch that is only a procedure's name runs that procedure, as on SQL Server.
             if (CommandType == CommandType.Text && Regex.IsMatch(sql, @"^\s*(?!(COMMIT|ROLLBACK|BEGIN|END)\b)[\w.\[\]]+\s*;?\s*$", RegexOptions.IgnoreCase)) sql = ProcedureText(sql.Trim().TrimEnd(';'));
             sql = TableFromProcedure(sql);
+            sql = TSqlMerge.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
             string translated = TSql.Translate(sql, Connection.Database);
             var cmd = Connection.Inner.CreateCommand();
