@@ -47,6 +47,7 @@ namespace Microsoft.Data.SqlClient
             if (CommandType == CommandType.Text && Regex.IsMatch(sql, @"^\s*(?!(COMMIT|ROLLBACK|BEGIN|END)\b)[\w.\[\]]+\s*;?\s*$", RegexOptions.IgnoreCase)) sql = ProcedureText(sql.Trim().TrimEnd(';'));
             sql = TableFromProcedure(sql);
             sql = TSqlMerge.Rewrite(sql);
+            sql = TSqlOrderBy.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
             string translated = TSql.Translate(sql, Connection.Database);
             var cmd = Connection.Inner.CreateCommand();

@@ -301,6 +301,41 @@ Public Class CalneRioTests
         Assert.False(C_Adr.CheckUniqueAdrNummer(0, 0, "4711"))
     End Sub
 
+    <Fact>
+    Public Sub F_A_TSP_JALVEVIA_HA_HS_ME_EditThenSave_MergesTheGridIntoTheTable()
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        C_Data.ExecuteSQL("INSERT INTO TSP_IMP_JALVEVIA_HA_HS_ME (ORDNUNG, HA, HS, ID_T_HOLZART) VALUES (1, 'FI', 'L', 1)")
+        C_Data.ExecuteSQL("INSERT INTO TSP_IMP_JALVEVIA_HA_HS_ME (ORDNUNG, HA, HS, ID_T_HOLZART) VALUES (2, 'KI', 'L', 2)")
+        Try
+            Using f As New F_A_TSP_JALVEVIA_HA_HS_ME()
+                Dim m As Func(Of String, Object) = Function(n) GetType(F_A_TSP_JALVEVIA_HA_HS_ME).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        m("bbiBearbeiten").PerformClick()
+                        ' One row changed, one taken out, one added: the save's MERGE updates, deletes and inserts.
+                        Dim dt As DataTable = m("gcHAHSME").DataSource
+                        dt.Rows(0)("HA") = "TA"
+                        dt.Rows.RemoveAt(1)
+                        dt.Rows.Add(dt.NewRow())
+                        dt.Rows(1)("HA") = "BU"
+                        dt.Rows(1)("ID_T_HOLZART") = 3
+                        m("bbiSpeichern").PerformClick()
+                        If m("bbiSpeichern").Enabled Then m("bbiAbbrechen").PerformClick()
+                        f.Close()
+                    End Sub))
+                f.Run(False)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+
+        Dim t As DataTable = C_Data.Table("SELECT ID, HA, HS FROM TSP_IMP_JALVEVIA_HA_HS_ME ORDER BY ID")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal("1 TA L", $"{t.Rows(0)("ID")} {t.Rows(0)("HA")} {t.Rows(0)("HS")}")
+        Assert.Equal("3 BU", $"{t.Rows(1)("ID")} {t.Rows(1)("HA")}")
+    End Sub
+
     ' A new top-level unit's code: pairs of digits, the first set, the rest "00".
     <Theory>
     <InlineData("03", True)>
