@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -286,5 +286,30 @@ namespace Microsoft.Data.SqlClient
         {
             public override object Invoke(object[] a) => DBNull.Value;
         }
+
+        /// <summary>The database's functions dbo.GetCoordinate_X/_Y(geo): a point's X (longitude) or Y (latitude);
+        /// GetCoordinate_X_DMS/_Y_DMS(geo): the same as degrees, minutes and seconds (00°00’00.00"), as the program writes them.</summary>
+        private static object Coord(object geo, int i, bool dms)
+        {
+            var n = WktNumbers(System.Text.RegularExpressions.Regex.Replace(Text(geo) ?? "", @"^\s*SRID=\d+;", ""));
+            if (n.Length < 2) return DBNull.Value;
+            double v = Convert.ToDouble(n[i], CultureInfo.InvariantCulture);
+            if (!dms) return v;
+            if (v == 0) return "";
+            v = Math.Abs(v);
+            int d = (int)Math.Truncate(v), m = (int)Math.Truncate((v - d) * 60);
+            double sec = Math.Round(((v - d) * 60 - m) * 60, 2, MidpointRounding.AwayFromZero);
+            if (sec >= 60) { m += 1; sec -= 60; }
+            if (m >= 60) { d += 1; m -= 60; }
+            return d.ToString("00") + "°" + m.ToString("00") + "’" + sec.ToString("00.00", CultureInfo.InvariantCulture) + "\"";
+        }
+        [SqliteFunction(Name = "GetCoordinate_X", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetCoordX : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 0, false); }
+        [SqliteFunction(Name = "GetCoordinate_Y", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetCoordY : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 1, false); }
+        [SqliteFunction(Name = "GetCoordinate_X_DMS", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetCoordXDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 0, true); }
+        [SqliteFunction(Name = "GetCoordinate_Y_DMS", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetCoordYDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 1, true); }
     }
 }
