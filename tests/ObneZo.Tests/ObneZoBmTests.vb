@@ -164,4 +164,39 @@ Public Class ObneZoBmTests
         Assert.True(CType(karte, Byte()).Length > 0)
     End Sub
 
+    <Fact>
+    Public Sub F_BM_RunModal_OpensTheNotice_WithItsEUDRStatements()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME) VALUES (N'KUNDE', N'Kunde')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-7', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, STK, MENGE, KUBATUR) VALUES (1, 3, 12.5, 12.5)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)")
+        ' Two statements, one linked to this notice.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EUDR_KOPF (REFERENZNUMMER, NAME) VALUES (N'R-1', N'E1'), (N'R-2', N'E2')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_EUDR_KOPF (ID_EUDR_KOPF, ID_BM_KOPF) VALUES (2, 1)")
+        Dim userBefore = LanviVo.C_SharedData.ID_User, aclBefore = LanviVo.C_SharedData.ID_ACL
+        LanviVo.C_SharedData.ID_User = 1 : LanviVo.C_SharedData.ID_ACL = 1 ' as the login sets them
+        Dim caption As String = Nothing
+        Dim eudr As System.Data.DataTable = Nothing
+        Try
+            ' As C_Module.RunModalForm opens a "BM_KOPF" record.
+            Using f As New Global.ObneZo.F_BM()
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        caption = f.Text
+                        Dim uc = GetType(Global.ObneZo.F_BM).GetField("objEUDR", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                        eudr = CType(uc.Grid.DataSource, System.Data.DataTable)
+                        f.Close()
+                    End Sub))
+                f.RunModal(1, False)
+            End Using
+        Finally
+            LanviVo.C_SharedData.ID_User = userBefore : LanviVo.C_SharedData.ID_ACL = aclBefore
+        End Try
+        Assert.EndsWith(" BM-7", caption)
+        Assert.Equal({"R-2"}, eudr.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("REFERENZNUMMER").ToString).ToArray())
+    End Sub
+
 End Class
