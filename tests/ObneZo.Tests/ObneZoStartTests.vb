@@ -74,10 +74,10 @@ Public Class ObneZoStartTests
 
     <Fact>
     Public Sub FirstStart_WritesTheIniDefaultKeys()
-        ' No ini file yet: the start writes its default keys before it looks for a connection.
+        ' No ini file yet: the start writes its default keys before it looks for a connection (FilterViewMode last).
         Dim written As String = Path.Combine(_dir, "ObneZo_ini.xml")
         Dim exeIni As String = Path.Combine(Path.GetDirectoryName(GetType(ObneZo.F_Login).Assembly.Location), "ObneZo_ini.xml")
-        Assert.True(RunExe(Nothing, Nothing, Function() File.Exists(exeIni) AndAlso File.ReadAllText(exeIni).Contains("ProxyPort")))
+        Assert.True(RunExe(Nothing, Nothing, Function() File.Exists(exeIni) AndAlso File.ReadAllText(exeIni).Contains("FilterViewMode")))
 
         Dim ini As String = File.ReadAllText(written)
         For Each key As String In {"wfpLanguage", "WfpSkin", "SQLCommandTimeOut", "SQLIsolationLevel", "ErrorHandling", "PathTempFiles", "PreviewRow", "FilterViewMode"}
