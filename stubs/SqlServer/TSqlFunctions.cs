@@ -34,6 +34,8 @@ namespace Microsoft.Data.SqlClient
         }
 
         internal static string Text(object v) => v == null || v is DBNull ? null : Convert.ToString(v, CultureInfo.InvariantCulture);
+        /// <summary>A geometry column's WKT without its SRID=n; prefix; null for NULL.</summary>
+        static string Wkt(object v) => Text(v) == null ? null : System.Text.RegularExpressions.Regex.Replace(Text(v), @"^\s*SRID=\d+;", "");
 
         /// <summary>tsql_convert('type', value[, style]).</summary>
         [SqliteFunction(Name = "tsql_convert", Arguments = -1, FuncType = FunctionType.Scalar)]
@@ -248,7 +250,7 @@ namespace Microsoft.Data.SqlClient
         {
             public override object Invoke(object[] a)
             {
-                var n = WktNumbers(System.Text.RegularExpressions.Regex.Replace(Text(a[0]) ?? "", @"^\s*SRID=\d+;", ""));
+                var n = WktNumbers(Wkt(a[0]) ?? "");
                 if (n.Length < 2) return DBNull.Value;
                 return string.Equals(Text(a[1]), "X", StringComparison.OrdinalIgnoreCase) ? n[0] : n[1];
             }
@@ -270,7 +272,7 @@ namespace Microsoft.Data.SqlClient
         private sealed class GeoWkt : SqliteFunction
         {
             public override object Invoke(object[] a) =>
-                Text(a[0]) == null ? DBNull.Value : (object)System.Text.RegularExpressions.Regex.Replace(Text(a[0]), @"^\s*SRID=\d+;", "");
+                (object)Wkt(a[0]) ?? DBNull.Value;
         }
 
         /// <summary>tsql_geo_fromtext(wkt, srid): geometry::STGeomFromText/STPolyFromText, kept as SRID=n;WKT.</summary>
@@ -291,7 +293,7 @@ namespace Microsoft.Data.SqlClient
         /// GetCoordinate_X_DMS/_Y_DMS(geo): the same as degrees, minutes and seconds (00°00’00.00"), as the program writes them.</summary>
         private static object Coord(object geo, int i, bool dms)
         {
-            var n = WktNumbers(System.Text.RegularExpressions.Regex.Replace(Text(geo) ?? "", @"^\s*SRID=\d+;", ""));
+            var n = WktNumbers(Wkt(geo) ?? "");
             if (n.Length < 2) return DBNull.Value;
             double v = Convert.ToDouble(n[i], CultureInfo.InvariantCulture);
             if (!dms) return v;
