@@ -179,7 +179,7 @@ Partial Public Class F_Main_Ribb
     ''' constructor of this class or in a field initializer. The state inside the C_Automat instance
     ''' can still change.
     ''' </summary>
-    Private ReadOnly cl_ImportAutomat As C_Automat
+    Private ReadOnly cl_ImportAutomat As New C_Automat
     Private cl_refreshManager As LanreTo.C_AutoRefreshManager
     Private cl_Alert As CalneRio.C_Alert
     Private lastSelectedNode As String

@@ -1,9 +1,14 @@
 -- wfp_LOAD_COL_STRING_SEL @LANGUAGE, @TYP, @ID_STRINGS: ID and TEXT of the strings whose ID is in the comma list
 -- @ID_STRINGS, in the language @LANGUAGE (an unknown code reads German). @TYP 1 reads the short text (STRING_CUST_KURZ),
 -- 2 the list text (STRING_CUST_LV), 0 the text; each falls back to the customer's text, then to the fixed text.
--- A string without text in that language is left out (the caller marks it NOT DEFINED).
-SELECT ID, TEXT FROM (
-    SELECT S.ID, CASE @LANGUAGE
+-- Columns: ID, TEXT, the string's type and its list text (STRING_CUST_LV, else TEXT), as the list generators read them.
+-- Every requested id (a positive number, once) gives a row: the texts are not shipped here, so an id without text in
+-- that language reads 'ID=n is NOT DEFINED', as C_Loc marks it; the generators index their captions by id.
+SELECT L.ID, COALESCE(T.TEXT, 'ID=' + CAST(L.ID AS NVARCHAR(10)) + ' is NOT DEFINED') AS TEXT, T.ID_T_STRINGS_TYP,
+    COALESCE(T.LV, T.TEXT, 'ID=' + CAST(L.ID AS NVARCHAR(10)) + ' is NOT DEFINED') AS LV
+FROM (SELECT DISTINCT ID FROM dbo.Split(@ID_STRINGS) WHERE ID > 0) L
+LEFT JOIN (
+    SELECT S.ID, S.ID_T_STRINGS_TYP, CASE @LANGUAGE WHEN 'DE' THEN S.STRING_CUST_LV_DE WHEN 'FR' THEN S.STRING_CUST_LV_FR WHEN 'GB' THEN S.STRING_CUST_LV_GB END AS LV, CASE @LANGUAGE
         WHEN 'DE' THEN COALESCE(CASE @TYP WHEN 1 THEN S.STRING_CUST_KURZ_DE WHEN 2 THEN S.STRING_CUST_LV_DE END, S.STRING_CUST_DE, S.STRING_FIX_DE)
         WHEN 'FR' THEN COALESCE(CASE @TYP WHEN 1 THEN S.STRING_CUST_KURZ_FR WHEN 2 THEN S.STRING_CUST_LV_FR END, S.STRING_CUST_FR, S.STRING_FIX_FR)
         WHEN 'GB' THEN COALESCE(CASE @TYP WHEN 1 THEN S.STRING_CUST_KURZ_GB WHEN 2 THEN S.STRING_CUST_LV_GB END, S.STRING_CUST_GB, S.STRING_FIX_GB)
@@ -23,4 +28,4 @@ SELECT ID, TEXT FROM (
     LEFT JOIN STRINGS_I S1 ON S1.ID_STRINGS = S.ID
     LEFT JOIN STRINGS_II S2 ON S2.ID_STRINGS = S.ID
     WHERE (',' + @ID_STRINGS + ',') LIKE ('%,' + CAST(S.ID AS NVARCHAR(10)) + ',%')
-) T WHERE TEXT IS NOT NULL
+) T ON T.ID = L.ID AND T.TEXT IS NOT NULL

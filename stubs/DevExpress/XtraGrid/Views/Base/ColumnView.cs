@@ -37,9 +37,10 @@ namespace DevExpress.XtraGrid.Views.Base
             else column.SetVisibleIndexCore(-1);
             for (int i = 0; i < list.Count; i++) list[i].SetVisibleIndexCore(i);
             LayoutChanged();
-            ColumnPositionChanged?.Invoke(column, EventArgs.Empty);
+            if (!IsUpdateLocked) ColumnPositionChanged?.Invoke(column, EventArgs.Empty);
         }
-        /// <summary>Raised (by the column) when a column is moved, shown or hidden.</summary>
+        /// <summary>Raised (by the column) when a column is moved, shown or hidden; not while the view's update is locked
+        /// (BeginUpdate, as when PopulateColumns makes the columns of a new DataSource).</summary>
         public event EventHandler ColumnPositionChanged;
         internal void RaiseColumnWidthChanged(DevExpress.XtraGrid.Columns.GridColumn column) { ColumnWidthChanged?.Invoke(this, new ColumnEventArgs(column)); }
 

@@ -1,0 +1,5 @@
+-- midetor_MODELS_KOMBI_INS @ID_MODELS_VIEW, @ID_MODELS_SEL, @ModelName, @Relation, @ID_User: a new combined model of
+-- the user; its id.
+INSERT INTO MODELS_KOMBI (NAME, RELATION, ID_MODELS_VIEW, ID_MODELS_SEL, ID_USERS, DATUM)
+VALUES (@ModelName, @Relation, @ID_MODELS_VIEW, @ID_MODELS_SEL, @ID_User, GETDATE());
+SELECT SCOPE_IDENTITY() AS ID
