@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -313,5 +313,17 @@ namespace Microsoft.Data.SqlClient
         private sealed class GetCoordXDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 0, true); }
         [SqliteFunction(Name = "GetCoordinate_Y_DMS", Arguments = 1, FuncType = FunctionType.Scalar)]
         private sealed class GetCoordYDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 1, true); }
+
+        /// <summary>The database's function dbo.f_wfp_GetFileName(path): the file name after the path's last \ or /.</summary>
+        [SqliteFunction(Name = "f_wfp_GetFileName", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetFileName : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                if (a[0] == null || a[0] is DBNull) return null;
+                string p = a[0].ToString();
+                return p.Substring(Math.Max(p.LastIndexOf('\\'), p.LastIndexOf('/')) + 1);
+            }
+        }
     }
 }

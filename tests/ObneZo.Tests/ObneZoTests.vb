@@ -54,7 +54,7 @@ Public MustInherit Class FreshDatabaseTest
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
         DorlaVex.C_Data.CloseConnection()
         Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)
