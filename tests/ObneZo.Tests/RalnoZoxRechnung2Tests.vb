@@ -8,29 +8,6 @@ Public Class RalnoZoxRechnung2Tests
     Private Const Cac As String = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
     Private Const Inv As String = "urn:oasis:names:specification:ubl:schema:xsd:Invoice-2"
 
-    ''' <summary>
-    ''' GenXML validates against UBL schema files under UblXSD in the working directory. The test lays
-    ''' permissive ones there (each with its target namespace; Invoice takes any content), so the run
-    ''' goes through without the published schemas.
-    ''' </summary>
-    Private Shared Sub WriteSchemas(ByVal pDir As String)
-        Dim lFiles As New Dictionary(Of String, String) From {
-            {"maindoc\UBL-invoice-2.1.xsd", Inv},
-            {"common\UBL-CommonAggregateComponents-2.1.xsd", Cac},
-            {"common\UBL-CommonBasicComponents-2.1.xsd", Cbc},
-            {"common\UBL-CommonExtensionComponents-2.1.xsd", "urn:oasis:names:specification:ubl:schema:xsd:CommonExtensionComponents-2"},
-            {"common\UBL-ExtensionContentDataType-2.1.xsd", "urn:oasis:names:specification:ubl:schema:xsd:CommonExtensionComponents-2"},
-            {"common\UBL-QualifiedDataTypes-2.1.xsd", "urn:oasis:names:specification:ubl:schema:xsd:QualifiedDataTypes-2"},
-            {"common\UBL-UnqualifiedDataTypes-2.1.xsd", "urn:oasis:names:specification:ubl:schema:xsd:UnqualifiedDataTypes-2"},
-            {"common\CCTS_CCT_SchemaModule-2.1.xsd", "urn:un:unece:uncefact:data:specification:CoreComponentTypeSchemaModule:2"}}
-        For Each lFile In lFiles
-            Dim lBody As String = If(lFile.Value = Inv, "<xs:element name=""Invoice""><xs:complexType><xs:sequence><xs:any processContents=""skip"" minOccurs=""0"" maxOccurs=""unbounded""/></xs:sequence><xs:anyAttribute processContents=""skip""/></xs:complexType></xs:element>", "")
-            Dim lPath As String = Path.Combine(pDir, "UblXSD", lFile.Key.Replace("\"c, Path.DirectorySeparatorChar))
-            Directory.CreateDirectory(Path.GetDirectoryName(lPath))
-            File.WriteAllText(lPath, "<xs:schema xmlns:xs=""http://www.w3.org/2001/XMLSchema"" targetNamespace=""" & lFile.Value & """ elementFormDefault=""qualified"">" & lBody & "</xs:schema>")
-        Next
-    End Sub
-
     Private Shared Function NewTable(ByVal pDecimals As String(), ByVal pDates As String(), ByVal pStrings As String()) As DataTable
         Dim lTable As New DataTable
         For Each lName In pDecimals : lTable.Columns.Add(lName, GetType(Decimal)) : Next
@@ -43,9 +20,10 @@ Public Class RalnoZoxRechnung2Tests
     Public Sub GenXML_WritesInvoiceWithTotalsTaxAndLines()
         Dim lDir As String = Path.Combine(Path.GetTempPath(), "xr2_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(lDir)
-        WriteSchemas(lDir)
+        ' GenXML reads the UBL schema files shipped with 035 from UblXSD beside the program (here the
+        ' test assembly), by paths relative to the working directory.
         Dim lOldDir As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = lDir
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Try
             Dim dtRech = NewTable({}, {"BT2", "BT7", "BT9", "BT72", "BT73", "BT74"},
                 {"BT1", "BT3", "BT5", "BT10", "BT11", "BT12", "BT13", "BT17", "BT19", "BT20", "BT22", "BT27", "BT31", "BT32", "BT35", "BT37", "BT38", "BT40",
@@ -90,6 +68,12 @@ Public Class RalnoZoxRechnung2Tests
             Dim lLine = x.Element(a + "InvoiceLine")
             Assert.Equal("MTQ", lLine.Element(b + "InvoicedQuantity").Attribute("unitCode").Value)
             Assert.Equal("Fichte Stammholz", lLine.Element(a + "Item").Element(b + "Name").Value)
+            Assert.Equal("", lGen.errSepa)
+
+            ' Without an invoice number the required cbc:ID is missing: the schema refuses the invoice.
+            r("BT1") = ""
+            Assert.Equal(9, lGen.GenXML(dtRech, dtItem, dtAbschlag, lOut, 238D, New ArrayList()))
+            Assert.Contains("IssueDate", lGen.errSepa)
         Finally
             Environment.CurrentDirectory = lOldDir
             Directory.Delete(lDir, True)
