@@ -68,6 +68,16 @@ Partial Public Class ucAdrTabWaldb
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The local association (ORTSVERBAND) the tab stores as text follows the association (FBG) chosen: its short name,
+    ''' read as the address tabs read a chosen address; an emptied choice empties it.
+    ''' </summary>
+    Private Sub uchWBadrWbFbg_ValueChanged() Handles uchWBadrWbFbg.ValueChanged
+        Dim dt As DataTable = C_Data.Table("SELECT ADR.KURZBEZEICHNUNG FROM (SELECT @ID AS ID) KOPF LEFT JOIN ADR ON ADR.ID = KOPF.ID",
+                                           C_Data.ParBindInt32("@ID", CLng(Val("0" & uchWBadrWbFbg.ValueID))))
+        uctWBortsverband.Value = dt.Rows(0)("KURZBEZEICHNUNG").ToString
+    End Sub
+
 #Region "implements IAdrTabControls"
     Public Sub New(pfrmParameter As C_AdrFormParameter)
         ' Dieser Aufruf ist für den Designer erforderlich.

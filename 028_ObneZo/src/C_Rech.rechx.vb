@@ -44,4 +44,18 @@ Partial Public Class C_Rech
         Return dt.Rows.Count > 0
     End Function
 
+    ''' <summary>
+    ''' Writes the invoice's lines again in its stored layout (CONFIG_HOLZ, as SaveCol reads it), with the unit prices of
+    ''' invoice pIdRechKopfAus less the fellings' fixed amount (GenHolzDt's "PREISAUSRECHKOPF").
+    ''' </summary>
+    Public Shared Sub SaveColPreisAusRech(pIdRechKopf As Integer, pIdRechKopfAus As Integer)
+        Dim arr As String() = DorlaVex.C_Data.Table("SELECT CONFIG_HOLZ FROM RECH_KOPF WHERE ID = @ID", DorlaVex.C_Data.ParBindInt32("@ID", pIdRechKopf)).Rows(0)("CONFIG_HOLZ").ToString.Split("|")
+        ReDim Preserve arr(2)
+        Dim pIdArrList As New ArrayList
+        For Each strId As String In Split(arr(0), ";")
+            If strId <> "" Then pIdArrList.Add(strId)
+        Next
+        SaveCol(pIdRechKopf, pIdArrList, arr(1) = "1", CInt("0" & arr(2)), "PREISAUSRECHKOPF" & pIdRechKopfAus)
+    End Sub
+
 End Class

@@ -36,6 +36,24 @@ Partial Public Class F_BM_Map
 
 #Region "Karte (Bild)"
     ''' <summary>
+    ''' A new map of the focused pile (detail tab: the piles' view centred on it) or of the notice (overview tab: all
+    ''' its drawn objects, else its piles), stored as bbiSaveImage stores the map shown.
+    ''' </summary>
+    Private Sub bbiNewImage_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiNewImage.ItemClick
+        If xtcData.SelectedTabPage Is xtpDetail Then
+            If FocusedPolterId() = 0 Then Exit Sub
+            If olPOI.Markers.Count > 0 Then MapControl.ZoomAndCenterMarkers(olPOI.Id)
+            Dim p As C_GmapPoint = CType(gvItems.GetRow(gvItems.FocusedRowHandle), C_GmapPoint)
+            MapControl.Position = New PointLatLng(p.Latitude, p.Longtitude)
+        ElseIf olGeo.Markers.Count > 0 OrElse olGeo.Polygons.Count > 0 OrElse olGeo.Routes.Count > 0 Then
+            MapControl.ZoomAllGeoObjects()
+        ElseIf olPOI.Markers.Count > 0 Then
+            MapControl.ZoomAndCenterMarkers(olPOI.Id)
+        End If
+        bbiSaveImage.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Detail tab: the map as shown is stored as the focused pile's map (POLTER.BM_KARTE); overview tab: as the
     ''' notice's map (BM_KOPF.KARTE).
     ''' </summary>
@@ -87,6 +105,16 @@ Partial Public Class F_BM_Map
         peImgPreview.EditValue = Nothing
     End Sub
 
+    ''' <summary>
+    ''' A pile whose map is not stored yet is marked with the warning colour, as grids mark what is still missing.
+    ''' </summary>
+    Private Sub gvItems_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles gvItems.RowCellStyle
+        If e.RowHandle < 0 Then Exit Sub
+        If CType(gvItems.GetRow(e.RowHandle), C_GmapPoint).MapImage Is Nothing Then
+            e.Appearance.BackColor = DevExpress.Skins.CommonColors.GetWarningColor(gcItems.LookAndFeel.ActiveLookAndFeel)
+        End If
+    End Sub
+
     Private Sub gvItems_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles gvItems.FocusedRowChanged
         ' Cleared first, so no focused row leaves the preview empty.
         peImgPreview.EditValue = Nothing
@@ -108,6 +136,22 @@ Partial Public Class F_BM_Map
         If gvOverview.FocusedRowHandle >= 0 Then
             peImgPreview.EditValue = CType(gvOverview.GetRow(gvOverview.FocusedRowHandle), C_GMapImages).MapImage
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A map changed in the overview grid is stored as its pile's map (POLTER.BM_KARTE), kept in the pile's row of the
+    ''' detail tab, and shown in the preview when its row is focused, as gvOverview_FocusedRowChanged shows it.
+    ''' </summary>
+    Private Sub gvOverview_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles gvOverview.CellValueChanged
+        If e.RowHandle < 0 OrElse e.Column.FieldName <> "MapImage" Then Exit Sub
+        Dim item As C_GMapImages = CType(gvOverview.GetRow(e.RowHandle), C_GMapImages)
+        C_Data.ExecuteSQL("UPDATE POLTER SET DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG = @ID_USERS, BM_KARTE = @DOKUMENT_FILE WHERE ID = @ID",
+                          C_Data.ParBindVarBinary("@DOKUMENT_FILE", item.MapImage), C_Data.ParBindInt32("@ID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("@ID", item.ID))
+        For Each p As C_GmapPoint In lPoints
+            If p.ID = item.ID Then p.MapImage = item.MapImage
+        Next
+        bolChange = True
+        If e.RowHandle = gvOverview.FocusedRowHandle Then gvOverview_FocusedRowChanged(gvOverview, Nothing)
     End Sub
 
     ''' <summary>

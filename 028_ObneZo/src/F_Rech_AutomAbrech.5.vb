@@ -640,6 +640,25 @@ Partial Public Class F_Rech_AutomAbrech
     End If
   End Sub
 
+  ''' <summary>
+  ''' The fixed amount asked in F_Rech_Autom_Fixpreis is stored for the fellings of the focused invoice
+  ''' (HAB_KOPF.PREISKALK_FIXBETRAG); the invoice's lines then take the unit prices of invoice IdRechKopfAus less it.
+  ''' </summary>
+  Private Sub bbiFixpreis_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiFixpreis.ItemClick
+    Dim id As Integer = FocusedRechKopf()
+    If id = 0 Then Exit Sub
+    Dim strBetrag As String = ""
+    Using frm As New F_Rech_Autom_Fixpreis
+      If Not frm.Run(strBetrag) Then Exit Sub
+    End Using
+    C_Data.ExecuteSQL("UPDATE HAB_KOPF SET PREISKALK_FIXBETRAG = @BETRAG WHERE ID IN (SELECT HAB.ID_HAB_KOPF FROM RECH_HOLZ_HAB INNER JOIN HAB ON HAB.ID = RECH_HOLZ_HAB.ID_HAB WHERE RECH_HOLZ_HAB.ID_RECH_KOPF = @ID)",
+                      C_Data.ParBindDec("@BETRAG", 18, 4, strBetrag), C_Data.ParBindInt32("@ID", id))
+    C_Rech.SaveColPreisAusRech(id, IdRechKopfAus)
+    C_Rech.MakeTaxes(id)
+    RefreshGrid()
+    bolChange = True
+  End Sub
+
   Private Sub bbiTabellen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiTabellen.ItemClick
     Dim id As Integer = FocusedRechKopf()
     If id <> 0 AndAlso C_Rech.ArtikelSpalte(id, C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = @ID", {C_Data.ParBindInt32("ID", CInt(gvAbr.GetFocusedRowCellValue("ID")))}).Rows(0)(0).ToString, "") Then

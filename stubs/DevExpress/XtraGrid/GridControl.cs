@@ -133,10 +133,12 @@ namespace DevExpress.XtraGrid
                 foreach (var c in cols)
                 {
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
+                    var style = (view as GridView)?.RaiseRowCellStyle(row, c);
+                    if (!focused && style != null && !style.BackColor.IsEmpty) using (var b = new SolidBrush(style.BackColor)) g.FillRectangle(b, r);
                     string text = view.GetRowCellDisplayText(row, c);
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
-                    TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : ForeColor, flags);
+                    TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
                     cx += c.Width;
                 }
             }

@@ -188,7 +188,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void ExportToXlsx(string filePath) { Export(filePath, "\t"); }
         public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Export(filePath, "\t"); }
         public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Export(filePath, options == null ? "," : options.Separator); }
-        /// <summary>Writes a cell of a data row; other handles (e.g. the auto filter row) are ignored.</summary>
+        /// <summary>Writes a cell of a data row and raises CellValueChanged; other handles (e.g. the auto filter row) are ignored.</summary>
         public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
         {
@@ -197,6 +197,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var pd = TypeDescriptor.GetProperties(row).Find(column.FieldName, true);
             if (pd != null) pd.SetValue(row, value ?? DBNull.Value);
             if (GridControl != null) GridControl.RefreshData();
+            CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
         }
 
         public event FocusedRowChangedEventHandler FocusedRowChanged;

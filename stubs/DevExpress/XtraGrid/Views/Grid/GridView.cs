@@ -111,6 +111,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
         public event EventHandler<RowCellStyleEventArgs> RowCellStyle;
+        /// <summary>The appearance of a data cell as RowCellStyle handlers set it, before the grid draws the cell.</summary>
+        internal DevExpress.Utils.AppearanceObject RaiseRowCellStyle(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) { var e = new RowCellStyleEventArgs(rowHandle, column, GetRowCellValue(rowHandle, column)); RowCellStyle?.Invoke(this, e); return e.Appearance; }
         public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
         public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
