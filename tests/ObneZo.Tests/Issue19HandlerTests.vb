@@ -3,8 +3,8 @@ Imports DorlaVex
 Imports Xunit
 
 ''' <summary>
-''' Issue 19: the handlers of the forest-owner tab's association, F_BM_Map's new map, items grid style and overview
-''' changes, and F_Rech_AutomAbrech's fixed-price deduction, on a fresh stand-in database (made from db/).
+''' Issue 19: the handlers of the forest-owner tab's association and of F_BM_Map's new map, items grid style and
+''' overview changes, on a fresh stand-in database (made from db/).
 ''' </summary>
 Public Class HandlerTests
     Inherits FreshDatabaseTest
