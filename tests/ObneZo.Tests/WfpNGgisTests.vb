@@ -87,6 +87,126 @@ Public Class WfpNGgisTests
         Assert.False(File.Exists(_log), "a message was shown")
     End Sub
 
+    ''' <summary>A forest owner's address (1), a position (1) in its forest site Q1 and in the district Eichwald.</summary>
+    Private Sub PositionOfAnOwner()
+        Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'77', N'HUBER', N'Huber', N'Huber Wald')")
+        Exec("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'WB', N'Waldbesitzer', N'WALDB')")
+        Exec("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Exec("INSERT INTO GEO_POSITION (GEO) VALUES (NULL)")
+        Exec("INSERT INTO T_QUASATOR (KURZ, ID_ADR_WB) VALUES (N'Q1', 1)")
+        Exec("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)")
+        Exec("INSERT INTO T_GEMARKUNG (GEMARKUNG) VALUES (N'Elsewhere')")
+        Exec("INSERT INTO T_GEMARKUNG (GEMARKUNG) VALUES (N'Eichwald')")
+        Exec("INSERT INTO T_GEMARKUNG_GEO (ID_T_GEMARKUNG, ID_GEO_POSITION) VALUES (2, 1)")
+    End Sub
+
+    ''' <summary>As AppMgr after its login: the connection, the seed user (ADMIN: its rights come with db/) and
+    ''' organisation, the licence (no key).</summary>
+    Private Sub InSession(body As Action)
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", _log)
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr)
+        Dim user As Integer = LanviVo.C_SharedData.ID_User, acl As Integer = LanviVo.C_SharedData.ID_ACL
+        Try
+            LanviVo.C_SharedData.ID_User = 1
+            LanviVo.C_SharedData.ID_ACL = 1
+            LanviVo.C_SharedData.LizenzFill()
+            JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+            body()
+        Finally
+            LanviVo.C_SharedData.ID_User = user
+            LanviVo.C_SharedData.ID_ACL = acl
+            DorlaVex.C_Data.CloseConnection()
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+    End Sub
+
+    ''' <summary>F_Main on position 1 as AppMgr runs it, the tile (or button) clicked as a user would, then F_Main closed;
+    ''' gives the action it returns and the address it hands back.</summary>
+    Private Function Click(control As String, ByRef adr As String) As String
+        Using f As New WfpNGgis.F_Main()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Dim c = CType(f.Controls.Find(control, True).Single(), Windows.Forms.Button)
+                    Assert.True(c.Enabled, control & " is disabled")
+                    c.PerformClick()
+                    f.Close()
+                End Sub))
+            Return f.Run("1", adr, "")
+        End Using
+    End Function
+
+    ''' <summary>Runs start; the first form of type T that shows is read by look and closed as a user would.</summary>
+    Private Function Opened(Of T As Windows.Forms.Form)(start As Action, look As Func(Of T, String)) As String
+        Dim seen As String = Nothing
+        Dim tm As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim w = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If w Is Nothing OrElse Not w.Visible Then Exit Sub
+                                tm.Stop()
+                                seen = look(w)
+                                w.Close()
+                            End Sub
+        tm.Start()
+        start()
+        tm.Dispose()
+        Return seen
+    End Function
+
+    Private Shared Sub AppMgrRun(name As String, ParamArray args As Object())
+        GetType(WfpNGgis.F_Main).Assembly.GetType("WfpNGgis.AppMgr").GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, args)
+    End Sub
+
+    ''' <summary>The tile answers with the licence message (no key) and leaves F_Main without an action; then what
+    ''' AppMgr starts for the tile's action opens the form of type T, read by look.</summary>
+    Private Function TileOpens(Of T As Windows.Forms.Form)(tile As String, run As String, look As Func(Of T, String)) As String
+        PositionOfAnOwner()
+        ' The forms' map names the entry assembly, which ZenroRaTests gives the runner's domain.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        Dim seen As String = Nothing
+        InSession(Sub()
+                      Dim adr As String = ""
+                      Assert.Null(Click(tile, adr))
+                      Assert.Contains("FE-GL-95", File.ReadAllText(_log))
+                      Assert.Equal("1", adr)
+                      seen = Opened(Of T)(Sub() AppMgrRun(run, If(run = "RunAdr", New Object() {"1", adr}, New Object() {"1"})), look)
+                  End Sub)
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub AddressTile_OpensTheOwnersAddress()
+        Dim shown = TileOpens(Of CalneRio.F_Adresse)("tiADR", "RunAdr",
+            Function(f) CStr(GetType(CalneRio.F_Adresse).GetField("IdAdr", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+        Assert.Equal("1", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ForestSiteTile_OpensThePositionsSite()
+        Dim shown = TileOpens(Of CalneRio.F_A_T_QUASATOR)("tiQuasator", "RunWO", Function(f) Focused(f, "gvQuasator", "KURZ"))
+        Assert.Equal("Q1", shown)
+    End Sub
+
+    <Fact>
+    Public Sub DistrictTile_OpensThePositionsDistrict()
+        Dim shown = TileOpens(Of CalneRio.F_A_T_GEMARKUNG)("tiGemarkung", "RunGEM", Function(f) Focused(f, "gvGemarkung", "GEMARKUNG"))
+        Assert.Equal("Eichwald", shown)
+    End Sub
+
+    Private Shared Function Focused(f As Windows.Forms.Form, view As String, field As String) As String
+        Dim gv = CType(f.GetType().GetProperty(view, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
+        Return CStr(gv.GetFocusedRowCellValue(field))
+    End Function
+
+    <Fact>
+    Public Sub InfoButton_OpensTheAboutBox()
+        PositionOfAnOwner()
+        Dim shown As String = Nothing
+        InSession(Sub() shown = Opened(Of CalneRio.F_About)(Sub() Click("sbInfo", ""), Function(f) f.Name))
+        Assert.Equal("F_About", shown)
+        Assert.False(File.Exists(_log), "a message was shown")
+    End Sub
+
     <Fact>
     Public Sub ContractTile_AnswersWithTheLicenceMessage_AndTheContractOfThePositionOpens()
         ' A forest site on the position, a contract whose plan names that site: the contract the tile leads to.
@@ -100,9 +220,6 @@ Public Class WfpNGgisTests
         ' Another owner's contract, on no site of the position.
         Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'78', N'MEIER', N'Meier', N'Meier Forst')")
         Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-10', 2)")
-        ' The user (of the central organisation, level 0) may write contracts.
-        Exec("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'WALDPFLEGEVERTRAGE', 1, 1)")
-        Exec("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'WALDPFLEGEVERTRAGE', 1, 1)")
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", _log)
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
