@@ -44,6 +44,9 @@ Public Class LanviVoTests
 
     <Fact>
     Public Sub Rights_LevelAndUserRowsDecideTogether()
+        ' Without the seed administrator's rights rows (db/11_rights_gis.sql).
+        C_Data.ExecuteSQL("DELETE FROM ACL_TREEVIEW")
+        C_Data.ExecuteSQL("DELETE FROM USERS_TREEVIEW")
         C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1) VALUES ('ADR', 1, 1, 0, 0)")
         C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1) VALUES ('RECH', 0, 0, 1, 1)")
         C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, 'ADR', 1, 0)")
@@ -61,6 +64,9 @@ Public Class LanviVoTests
 
     <Fact>
     Public Sub Rights_WithoutRows_ReadOnlyExceptLockedNodes_AndNoneWithoutLevel()
+        ' Without the seed administrator's rights rows (db/11_rights_gis.sql).
+        C_Data.ExecuteSQL("DELETE FROM ACL_TREEVIEW")
+        C_Data.ExecuteSQL("DELETE FROM USERS_TREEVIEW")
         Assert.True(C_Rights.IsNodeVisible("WALDPFLEGEVERTRAGE"))
         Assert.True(C_Rights.IsNodeReadOnly("WALDPFLEGEVERTRAGE"))
         Assert.False(C_Rights.IsNodeVisible("LOSVORGABE"))

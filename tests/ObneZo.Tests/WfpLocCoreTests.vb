@@ -56,7 +56,7 @@ Public Class WfpLocCoreTests
             "INSERT INTO CONTROLS (ID, FORM_NAME, CONTROL, ID_STRINGS) VALUES (5, NULL, N'bbiSave', 5)",
             "INSERT INTO CONTROLS (ID, FORM_NAME, CONTROL, ID_STRINGS) VALUES (6, N'F_Other', N'btnHelp', 1)",
             "INSERT INTO CONTROLS_TOOLTIP (ID, ID_CONTROLS, HEADER_GB, BODY_GB) VALUES (1, 2, N'Owner', N'Name of the owner')",
-            "INSERT INTO MELDUNGEN (ID, NUMMER, TEXT, TEXT_GB) VALUES (1, N'IN-GL-42', N'{0} steht in {1}', N'{0} is used in {1}')"}
+            "INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'IN-GL-42', N'{0} steht in {1}', N'{0} is used in {1}')"}
             C_Data.ExecuteSQL(vSql)
         Next
     End Sub

@@ -158,8 +158,8 @@ Public Class WfpNGgisTests
     End Sub
 
     ''' <summary>The tile answers with the licence message (no key) and leaves F_Main without an action; then what
-    ''' AppMgr starts for the tile's action opens the form of type T, read by look.</summary>
-    Private Function TileOpens(Of T As Windows.Forms.Form)(tile As String, run As String, look As Func(Of T, String)) As String
+    ''' AppMgr starts for the tile's action (run, given the address F_Main hands back) opens the form of type T, read by look.</summary>
+    Private Function TileOpens(Of T As Windows.Forms.Form)(tile As String, run As Action(Of String), look As Func(Of T, String)) As String
         PositionOfAnOwner()
         ' The forms' map names the entry assembly, which ZenroRaTests gives the runner's domain.
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
@@ -169,27 +169,27 @@ Public Class WfpNGgisTests
                       Assert.Null(Click(tile, adr))
                       Assert.Contains("FE-GL-95", File.ReadAllText(_log))
                       Assert.Equal("1", adr)
-                      seen = Opened(Of T)(Sub() AppMgrRun(run, If(run = "RunAdr", New Object() {"1", adr}, New Object() {"1"})), look)
+                      seen = Opened(Of T)(Sub() run(adr), look)
                   End Sub)
         Return seen
     End Function
 
     <Fact>
     Public Sub AddressTile_OpensTheOwnersAddress()
-        Dim shown = TileOpens(Of CalneRio.F_Adresse)("tiADR", "RunAdr",
+        Dim shown = TileOpens(Of CalneRio.F_Adresse)("tiADR", Sub(adr) AppMgrRun("RunAdr", "1", adr),
             Function(f) CStr(GetType(CalneRio.F_Adresse).GetField("IdAdr", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
         Assert.Equal("1", shown)
     End Sub
 
     <Fact>
     Public Sub ForestSiteTile_OpensThePositionsSite()
-        Dim shown = TileOpens(Of CalneRio.F_A_T_QUASATOR)("tiQuasator", "RunWO", Function(f) Focused(f, "gvQuasator", "KURZ"))
+        Dim shown = TileOpens(Of CalneRio.F_A_T_QUASATOR)("tiQuasator", Sub(adr) AppMgrRun("RunWO", "1"), Function(f) Focused(f, "gvQuasator", "KURZ"))
         Assert.Equal("Q1", shown)
     End Sub
 
     <Fact>
     Public Sub DistrictTile_OpensThePositionsDistrict()
-        Dim shown = TileOpens(Of CalneRio.F_A_T_GEMARKUNG)("tiGemarkung", "RunGEM", Function(f) Focused(f, "gvGemarkung", "GEMARKUNG"))
+        Dim shown = TileOpens(Of CalneRio.F_A_T_GEMARKUNG)("tiGemarkung", Sub(adr) AppMgrRun("RunGEM", "1"), Function(f) Focused(f, "gvGemarkung", "GEMARKUNG"))
         Assert.Equal("Eichwald", shown)
     End Sub
 
@@ -220,52 +220,16 @@ Public Class WfpNGgisTests
         ' Another owner's contract, on no site of the position.
         Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'78', N'MEIER', N'Meier', N'Meier Forst')")
         Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-10', 2)")
-        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", _log)
-        DorlaVex.C_Data.CloseConnection()
-        DorlaVex.C_Data.Instance(_connStr)
-        Dim user As Integer = LanviVo.C_SharedData.ID_User, acl As Integer = LanviVo.C_SharedData.ID_ACL
-        Try
-            LanviVo.C_SharedData.ID_User = 1
-            LanviVo.C_SharedData.ID_ACL = 1
-            LanviVo.C_SharedData.LizenzFill()
-            JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
-
-            ' The tile, clicked as a user would: without a licence key it shows the licence message and stays open.
-            Dim action As String
-            Using f As New WfpNGgis.F_Main()
-                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
-                    Sub()
-                        CType(f.Controls.Find("tiWPV", True).Single(), Windows.Forms.Button).PerformClick()
-                        f.Close()
-                    End Sub))
-                action = f.Run("1", "", "")
-            End Using
-            Assert.Null(action)
-            Dim afterTile As String = File.ReadAllText(_log)
-            Assert.Contains("FE-GL-95", afterTile)
-
-            ' What the tile starts (AppMgr's "WPV" case): the contract found from the position opens.
-            Dim shown As String = Nothing
-            Dim t As New Windows.Forms.Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   Dim w = Windows.Forms.Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault()
-                                   If w Is Nothing OrElse Not w.Visible Then Exit Sub
-                                   t.Stop()
-                                   shown = w.Text
-                                   w.Close()
-                               End Sub
-            t.Start()
-            Dim appMgr As Type = GetType(WfpNGgis.F_Main).Assembly.GetType("WfpNGgis.AppMgr")
-            appMgr.GetMethod("RunWPV", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {"1", ""})
-            t.Dispose()
-            Assert.NotNull(shown)
-            Assert.Contains("(77 - Huber Wald)", shown)
-            Assert.Equal(afterTile, File.ReadAllText(_log))
-        Finally
-            LanviVo.C_SharedData.ID_User = user
-            LanviVo.C_SharedData.ID_ACL = acl
-            DorlaVex.C_Data.CloseConnection()
-            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
-        End Try
+        InSession(Sub()
+                      ' The tile, clicked as a user would: without a licence key it shows the licence message and stays open.
+                      Assert.Null(Click("tiWPV", ""))
+                      Dim afterTile As String = File.ReadAllText(_log)
+                      Assert.Contains("FE-GL-95", afterTile)
+                      ' What the tile starts (AppMgr's "WPV" case): the contract found from the position opens.
+                      Dim shown = Opened(Of CalneRio.F_Waldpflegevertrag)(Sub() AppMgrRun("RunWPV", "1", ""), Function(w) w.Text)
+                      Assert.NotNull(shown)
+                      Assert.Contains("(77 - Huber Wald)", shown)
+                      Assert.Equal(afterTile, File.ReadAllText(_log))
+                  End Sub)
     End Sub
 End Class
