@@ -1,4 +1,5 @@
-// Stand-in for the Outlook interop library: the application object. No Outlook is installed here.
+// Stand-in for the Outlook interop library: the application object. No Outlook is installed here: every
+// ApplicationClass opens the one session of this process (OutlookSession), whose folders are held in memory.
 using System;
 using System.Runtime.InteropServices;
 
@@ -27,16 +28,30 @@ namespace Microsoft.Office.Interop.Outlook
         NameSpace Session { get; }
     }
 
-    /// <summary>Creating it fails as for a COM class that is not registered (REGDB_E_CLASSNOTREG).</summary>
-    public class ApplicationClass : Application
+    /// <summary>Outlook's application: all instances share the process's one session, as all references to a running
+    /// Outlook do. Items it creates raise its ItemSend when sent.</summary>
+    public class ApplicationClass : Application, ApplicationEvents_Event
     {
-        public ApplicationClass()
-        {
-            throw new COMException("Outlook is not installed on this machine (class not registered).", unchecked((int)0x80040154));
-        }
-        public NameSpace Session { get { return null; } }
+        public event ApplicationEvents_ItemSendEventHandler ItemSend;
+        public NameSpace Session { get { return OutlookSession.Current; } }
+        /// <summary>No Outlook window is open here.</summary>
         public Explorer ActiveExplorer { get { return null; } }
-        public NameSpace GetNamespace(string type) { return null; }
-        public object CreateItem(OlItemType itemType) { return null; }
+        public NameSpace GetNamespace(string type) { return OutlookSession.Current; }
+        public object CreateItem(OlItemType itemType)
+        {
+            switch (itemType)
+            {
+                case OlItemType.olMailItem: return new MailItemClass { Application = this };
+                case OlItemType.olContactItem: return new ContactItemClass();
+                default: throw new COMException("The item type is not available.", unchecked((int)0x80004001));
+            }
+        }
+        /// <summary>Raises ItemSend for an item about to be sent; true when a handler cancelled it.</summary>
+        internal bool OnItemSend(object item)
+        {
+            bool cancel = false;
+            ItemSend?.Invoke(item, ref cancel);
+            return cancel;
+        }
     }
 }

@@ -8,7 +8,7 @@ namespace Microsoft.Office.Interop.Outlook
     public enum OlDefaultFolders
     {
         olFolderDeletedItems = 3, olFolderOutbox = 4, olFolderSentMail = 5, olFolderInbox = 6,
-        olFolderCalendar = 9, olFolderContacts = 10
+        olFolderCalendar = 9, olFolderContacts = 10, olFolderDrafts = 16
     }
 
     public enum OlSaveAsType { olTXT = 0, olRTF = 1, olTemplate = 2, olMSG = 3, olDoc = 4, olHTML = 5 }
