@@ -140,12 +140,12 @@ namespace Microsoft.Data.SqlClient
             return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");
         }
 
-        /// <summary>STUFF((SELECT [DISTINCT] 'sep' + expr FROM ... FOR XML PATH(''), TYPE).value(...), 1, n, ''): the items joined
-        /// by sep, as SQLite's group_concat.</summary>
+        /// <summary>STUFF((SELECT [DISTINCT] 'sep' + expr FROM ... FOR XML PATH(''), TYPE).value(...), 1, n, ''): sep + item for
+        /// each item, joined by SQLite's group_concat, less the first n characters.</summary>
         private static string StuffForXmlPath(string s)
         {
             var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*\\+\\s*", I);
-            var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*\\d+\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
+            var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*(\\d+)\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
             Match m;
             int from = 0;
             while (from < s.Length && (m = head.Match(s, from)).Success)
@@ -162,10 +162,10 @@ namespace Microsoft.Data.SqlClient
                 Match t = end < 0 ? Match.Empty : tail.Match(s.Substring(end));
                 if (end < 0 || !t.Success) { from = m.Index + m.Length; continue; }
                 string expr = s.Substring(m.Index + m.Length, fromAt - m.Index - m.Length).Trim(), rest = s.Substring(fromAt, end - fromAt).TrimEnd();
-                string sep = m.Groups[2].Value;
+                string sep = m.Groups[2].Value, from1 = (int.Parse(t.Groups[3].Value) + 1).ToString();
                 string repl = m.Groups[1].Success
-                    ? "(SELECT group_concat(tsql_v, " + sep + ") FROM (SELECT DISTINCT " + expr + " AS tsql_v " + rest + "))"
-                    : "(SELECT group_concat(" + expr + ", " + sep + ") " + rest + ")";
+                    ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT DISTINCT " + expr + " AS tsql_v " + rest + "))"
+                    : "(SELECT substr(group_concat(" + sep + " || (" + expr + "), ''), " + from1 + ") " + rest + ")";
                 s = s.Substring(0, m.Index) + repl + s.Substring(end + t.Length);
                 from = m.Index + repl.Length;
             }

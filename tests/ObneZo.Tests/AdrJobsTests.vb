@@ -63,4 +63,46 @@ Public Class AdrJobsTests
         Assert.Equal(mine.EntryID, t.Rows(0)("ENTRY_ID").ToString)
     End Sub
 
+    <Fact>
+    Public Sub SyncOutlookContacts_WritesTheAddressAsContact_AndUpdatesItOnTheNextSync()
+        Dim guid As String = System.Guid.NewGuid.ToString
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG) VALUES (N'WB', N'Waldbesitzer')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, VORNAME, NAME, ORT, EMAIL, GUID) VALUES (N'HUBER', N'Anna', N'Huber', N'Freiburg', N'huber@wald.de', '" & guid & "')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim contacts = Folder(Outlook.OlDefaultFolders.olFolderContacts).Items
+        Dim mine = Function() contacts.Cast(Of Object).OfType(Of Outlook.ContactItem).Where(Function(k) k.CustomerID = guid).ToList()
+
+        ' As the main window's ribbon item starts it for the selected addresses.
+        Using f As New DevExpress.XtraEditors.XtraForm()
+            Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
+            DorlaVex.C_Data.ExecuteSQL("UPDATE ADR SET ORT = N'Basel' WHERE ID = 1")
+            Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
+        End Using
+
+        Assert.Single(mine())
+        Dim c As Outlook.ContactItem = mine()(0)
+        Assert.Equal("Huber", c.LastName)
+        Assert.Equal("Basel", c.BusinessAddressCity)
+        Assert.Equal("huber@wald.de", c.Email1Address)
+        Assert.Equal("OBNEZO, OBNEZO-Waldbesitzer", c.Categories)
+        Assert.NotNull(New Outlook.ApplicationClass().Session.Categories("OBNEZO-Waldbesitzer"))
+    End Sub
+
+    <Fact>
+    Public Sub VersandMail_SentInTheBackgroundByOutlook_LandsInSentItems()
+        ' The mail module sends by Outlook (no mail setting row: Outlook), as the start loads the settings.
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim subject As String = "Rechnung " & Guid.NewGuid.ToString("N")
+        Dim mail As New Global.ObneZo.C_VersandMail.C_VersandEmailData("huber@wald.de") With {.MailSubject = subject, .MailBody = "<p>Anbei die Rechnung.</p>"}
+        Dim msg As String = ""
+
+        ' As the mail module's background sending hands on each mail.
+        Assert.True(Global.ObneZo.C_VersandMail.EmailSendInBackground(mail, msg))
+        Assert.True(mail.IsSend)
+        Dim sent = Folder(Outlook.OlDefaultFolders.olFolderSentMail).Items.Cast(Of Object).OfType(Of Outlook.MailItem).Where(Function(m) m.Subject = subject).Single()
+        Assert.Equal("huber@wald.de", sent.To)
+        Assert.Equal("<p>Anbei die Rechnung.</p>", sent.HTMLBody)
+        Assert.Equal(mail.Tag, sent.EntryID)
+    End Sub
+
 End Class
