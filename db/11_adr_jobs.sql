@@ -1,7 +1,7 @@
 -- The address jobs (plain T-SQL): the address journal (ucAdrTabJournal, the Outlook mail import F_OutlookImport,
--- mails journaled by c_eMail), its kinds of entries, the import's look-back days per user, and the address columns
+-- mails journaled by c_eMail), its kinds of entries, documents and scheduled appointments, the import's look-back days per user, and the address columns
 -- the Outlook contact sync (C_Adr.SyncOutlookContacts) reads.
-CREATE TABLE T_KAT_JOURNAL (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, KURZ NVARCHAR(50) NULL, LANG NVARCHAR(255) NULL, LDNR INT NULL, STANDART BIT NULL, UNZULASSIG BIT NOT NULL DEFAULT 0)
+CREATE TABLE T_KAT_JOURNAL (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, KURZ NVARCHAR(50) NULL, LANG NVARCHAR(255) NULL, LDNR INT NULL, STANDART BIT NULL, IST_TELEFON BIT NULL, UNZULASSIG BIT NOT NULL DEFAULT 0)
 GO
 CREATE TABLE ADR_JOURNAL (
     ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -29,4 +29,11 @@ GO
 ALTER TABLE ADR ADD INTERNET NVARCHAR(255) NULL
 GO
 ALTER TABLE ADR ADD GEBURTSDATUM DATETIME NULL
+GO
+-- ID_ADR_JOURNAL as BIGINT: the stand-in reads an IDENTITY key as a 64-bit integer, and the journal tab relates the
+-- documents to the entries (a DataRelation wants one type on both sides).
+CREATE TABLE ADR_JOURNAL_DOKUMENTE (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_ADR_JOURNAL BIGINT NOT NULL, DOKUMENTE_NAME NVARCHAR(260) NULL, DOKUMENT VARBINARY(MAX) NULL, ID_USERS INT NULL, ID_USERS_ANDERUNG INT NULL, DATUM DATETIME NULL, DATUM_ANDERUNG DATETIME NULL)
+GO
+-- A journal entry's scheduled appointment (its reminder): the columns the journal reads.
+CREATE TABLE SCH_APPOINTMENTS (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_ADR_JOURNAL INT NULL, STARTDATE DATETIME NULL)
 GO

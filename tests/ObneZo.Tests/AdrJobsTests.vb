@@ -105,4 +105,49 @@ Public Class AdrJobsTests
         Assert.Equal(mail.Tag, sent.EntryID)
     End Sub
 
+    <Fact>
+    Public Sub AdrTabJournal_ListsTheEntries_AndSavesANewOne()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME) VALUES (N'HUBER', N'Huber')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_JOURNAL (ID_ADR, TIME_FROM, BETREFF) VALUES (1, '2026-01-05 10:00:00', N'Anruf wegen Holz')")
+        ' The user may write the journal tab.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ADR_TAB_JOURNAL', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ADR_TAB_JOURNAL', 1, 1)")
+        Dim listed As String = Nothing, failure As Exception = Nothing
+        ' The journal tab opens as the address form's tab item opens it; the user adds an entry and saves it.
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim w = Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().FirstOrDefault(Function(x) x.Name = "F_AdrTabJournal")
+                               If w Is Nothing OrElse Not w.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   Dim uc = w.Controls.OfType(Of CalneRio.ucAdrTabJournal)().Single()
+                                   Dim gv = CType(CType(uc.Controls.Find("gcJournal", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                   listed = String.Join(";", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetDataRow(i)("BETREFF").ToString))
+                                   Dim item = Function(n As String) CType(GetType(CalneRio.ucAdrTabJournal).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc), DevExpress.XtraBars.BarButtonItem)
+                                   item("bbiNeu").PerformClick()
+                                   uc.uctBetreff.Value = "Besuch im Wald"
+                                   item("bbiSpeichern").PerformClick()
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               w.Close()
+                           End Sub
+        Dim userBefore As Integer = LanviVo.C_SharedData.ID_User
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets it
+        Try
+            t.Start()
+            CalneRio.C_Adr.RunAdrFormTab(Nothing, 1, False, CalneRio.C_Adr.TabJournal)
+        Finally
+            t.Dispose()
+            LanviVo.C_SharedData.ID_User = userBefore
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+
+        Assert.Equal("Anruf wegen Holz", listed)
+        Dim j = DorlaVex.C_Data.Table("SELECT BETREFF, ID_USERS FROM ADR_JOURNAL WHERE ID_ADR = 1 ORDER BY ID")
+        Assert.Equal(2, j.Rows.Count)
+        Assert.Equal("Besuch im Wald", j.Rows(1)("BETREFF").ToString)
+        Assert.Equal(1, CInt(j.Rows(1)("ID_USERS")))
+    End Sub
+
 End Class
