@@ -150,4 +150,66 @@ Public Class AdrJobsTests
         Assert.Equal(1, CInt(j.Rows(1)("ID_USERS")))
     End Sub
 
+    <Fact>
+    Public Sub ExportCsv_WritesTheModelsColumnsOfTheChosenAddresses()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does: the list generators' own connection
+        ' The address list's generator (027's, DEMO_GENERATOR_USE; C_Gen reads the option once per process).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        useNew.SetValue(Nothing, True)
+        ' The export joins its columns through the old generator, whose start reads the group captions (texts made here).
+        DorlaVex.C_Data.ExecuteSQL("WITH N (I) AS (SELECT 2296 UNION ALL SELECT I + 1 FROM N WHERE I < 5037) INSERT INTO STRINGS (ID, STRING_FIX_DE) SELECT I, N'Gruppe' FROM N")
+        For Each n In {"Huber", "Meier", "Zeller"}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'" & n.ToUpper & "', N'" & n & "', N'Ort " & n & "')")
+        Next
+        ' The user's standard model for the buyers' export: name and place (the generator's columns 9 and 12).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Käufer', N'9,12', N'EXPORTADRKAUFCSV', 1, 1)")
+        ' As the main window's export item hands on the selected addresses (Zeller and Huber).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO tmp_Export (ID, ID_USERS) VALUES (3, 1), (1, 1)")
+        Dim dir As String = Path.Combine(_dir, "export")
+        Directory.CreateDirectory(dir)
+        Dim failure As Exception = Nothing
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}, t2 As New Windows.Forms.Timer With {.Interval = 200}
+        ' The save dialog, with the file name the export proposes: the user saves.
+        AddHandler t2.Tick, Sub()
+                                Dim dlg = Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().FirstOrDefault(Function(x) x.Visible AndAlso AllControls(x).OfType(Of Windows.Forms.Button)().Any(Function(b) b.Text.Replace("&", "") = "Save"))
+                                If dlg Is Nothing Then Exit Sub
+                                t2.Stop()
+                                AllControls(dlg).OfType(Of Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                            End Sub
+        ' The export item of the form; its save dialog runs inside the click.
+        AddHandler t.Tick, Sub()
+                               Dim f = Windows.Forms.Application.OpenForms.OfType(Of CalneRio.F_ExportCsv)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   t2.Start()
+                                   CType(GetType(CalneRio.F_ExportCsv).GetProperty("bbiExport", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                           End Sub
+        Dim userBefore As Integer = LanviVo.C_SharedData.ID_User
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets it
+        Try
+            t.Start()
+            Call New CalneRio.F_ExportCsv().Run("ADRESSEN", "EXPORTADRKAUFCSV", dir)
+        Finally
+            t.Dispose()
+            t2.Dispose()
+            LanviVo.C_SharedData.ID_User = userBefore
+            useNew.SetValue(Nothing, before)
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+
+        Dim file As String = Directory.GetFiles(dir, "Kaufer_*.txt").Single()
+        Assert.Equal({"MobileForst;Käufer", "Huber;Ort Huber", "Zeller;Ort Zeller"}, IO.File.ReadAllLines(file))
+    End Sub
+
+    Private Shared Function AllControls(c As Windows.Forms.Control) As IEnumerable(Of Windows.Forms.Control)
+        Return c.Controls.Cast(Of Windows.Forms.Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
 End Class
