@@ -208,7 +208,7 @@ Public Class C_AI_ChatHistory
     End Function
 
     Private Shared Function CreateSession(ByVal pTitle As String) As Integer
-        Dim lRes As Data.DataTable = C_AI_Dal.QueryTable(
+        Dim lRes As Data.DataTable = C_AI_Dal.ExecuteReturningTable(
             "INSERT INTO AI_CHAT_SESSION (ID_USERS,ID_ACL,TITEL,DATUM,DATUM_LETZTE,PROVIDER,MODELL,TOKENS,ANZ_FRAGEN) " &
             "VALUES (@ID_USERS,@ID_ACL,@TITEL,GETDATE(),GETDATE(),@PROVIDER,@MODELL,0,0); " &
             "SELECT CAST(SCOPE_IDENTITY() AS int) AS ID",

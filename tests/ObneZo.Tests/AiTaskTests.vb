@@ -84,6 +84,11 @@ Public Class AiTaskTests
             Dim answer = shown.Last(Function(m) m.IsIncoming AndAlso Not m.IsSystem)
             Assert.Contains("execute_sql", answer.Text)
             Assert.Matches("ANZAHL\D+2\b", answer.Text)
+            ' The turn is kept as the user's session: question and answer.
+            Dim saved = DorlaVex.C_Data.Table("SELECT S.ID_USERS, S.ANZ_FRAGEN, M.ROLLE FROM AI_CHAT_SESSION S JOIN AI_CHAT_MESSAGE M ON M.ID_AI_CHAT_SESSION = S.ID ORDER BY M.LDNR")
+            Assert.Equal({"user", "assistant"}, saved.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("ROLLE").ToString).ToArray())
+            Assert.Equal(1, CInt(saved.Rows(0)("ID_USERS")))
+            Assert.Equal(1, CInt(saved.Rows(0)("ANZ_FRAGEN")))
         End Using
     End Sub
 
