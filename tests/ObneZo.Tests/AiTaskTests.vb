@@ -92,4 +92,88 @@ Public Class AiTaskTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Selektion_SuggestAndApply_GivesTheTokensThatSelectTheAddresses()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-AI-02', N'Daten an den KI-Anbieter übermitteln?', N'Send data to the AI provider?')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, LESEN_1, LESEN_2, LESEN_3, LESEN_4, SCHREIBEN_0, SCHREIBEN_1, SCHREIBEN_2, SCHREIBEN_3, SCHREIBEN_4) VALUES (N'HIZ_AI', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HIZ_AI', 1, 1)") ' the user may use the AI
+        ' The address columns from 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        useNew.SetValue(Nothing, True)
+        Dim log = Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing) ' the disclaimer's boxes are shown: the user says Yes
+        Using ep As New AIEndpoint.ChatEndpoint()
+            UseEndpoint(ep, AIProviderType.Gallebex, "AI_CHAT_GALLEBEX_KEY", "AI_CHAT_GALLEBEX_MODEL")
+            Dim tokens As String = "", id As Integer = 0, ok As Boolean = False, shown As String = ""
+            Dim failure As Exception = Nothing
+            Try
+                Using host As New Form() With {.ShowInTaskbar = False}
+                    Dim field = Function(o As Object, n As String) o.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+                    Dim asked As Boolean = False, started As Date = Now
+                    Dim user As New Timer() With {.Interval = 200}
+                    AddHandler user.Tick, Sub()
+                                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                  If (Now - started).TotalSeconds > 60 AndAlso f IsNot host Then
+                                                      f.Close() ' no answer: the test fails instead of waiting
+                                                  ElseIf TypeOf f Is Global.ObneZo.F_AI_Selektion Then
+                                                      If Not asked Then
+                                                          asked = True
+                                                          DirectCast(field(f, "mePrompt"), Control).Text = "Adressen in Bonn: return_selektion {""conditions"":[{""columnId"":12,""op"":""eq"",""value"":""Bonn"",""orWithPrevious"":false}]}"
+                                                          Dim b = DirectCast(field(f, "btnVorschlagen"), Button)
+                                                          f.BeginInvoke(New Action(AddressOf b.PerformClick)) ' the click's boxes open after this tick
+                                                      ElseIf DirectCast(field(f, "btnAnwenden"), Button).Enabled Then
+                                                          shown = DirectCast(field(f, "meErgebnis"), Control).Text
+                                                          DirectCast(field(f, "btnAnwenden"), Button).PerformClick()
+                                                      End If
+                                                  ElseIf f IsNot host Then
+                                                      ' A question box: Yes.
+                                                      Dim yes = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text.Replace("&", "") = "Yes")
+                                                      If yes IsNot Nothing Then f.BeginInvoke(New Action(AddressOf yes.PerformClick))
+                                                  End If
+                                              Next
+                                          End Sub
+                    AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                user.Start()
+                                ' As F_Main_Ribb's KI selection item opens it on the address node.
+                                ok = Global.ObneZo.F_AI_Selektion.Run(host, "ADR", "ADR", tokens, id)
+                            Catch ex As Exception
+                                failure = ex
+                            End Try
+                            user.Stop()
+                            host.Close()
+                        End Sub))
+                    Application.Run(host)
+                    user.Dispose()
+                End Using
+            Finally
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+                useNew.SetValue(Nothing, before)
+            End Try
+            If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+            Assert.True(ok, shown)
+            Assert.Equal("12|1|Bonn", tokens)
+            Assert.Equal(0, id)
+            Assert.Contains("Bonn", shown)
+            ' The tokens select the address the user asked for.
+            Dim from As String = "", where As String = ""
+            WfpNGgen.C_Selection.MainFromWhere("ADR", from, where, 1)
+            WfpNGgen.C_Sel.KonvToSQL(tokens, "ADR", from, where)
+            Assert.Equal("Müller", DorlaVex.C_Data.Table("SELECT ADR.NAME FROM " & from & " WHERE " & where).Rows.Cast(Of System.Data.DataRow)().Single()(0).ToString)
+        End Using
+    End Sub
+
+    Private Shared Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d In AllControls(child)
+                Yield d
+            Next
+        Next
+    End Function
+
 End Class
