@@ -36,7 +36,7 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => _r.GetFieldType(ordinal);
+        public override Type GetFieldType(int ordinal) => Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -45,8 +45,22 @@ namespace Microsoft.Data.SqlClient
         public override string GetName(int ordinal) => _r.GetName(ordinal);
         public override int GetOrdinal(string name) => _r.GetOrdinal(name);
         public override string GetString(int ordinal) => _r.GetString(ordinal);
-        public override object GetValue(int ordinal) => _r.GetValue(ordinal);
-        public override int GetValues(object[] values) => _r.GetValues(values);
+        public override object GetValue(int ordinal)
+        {
+            object v = _r.GetValue(ordinal);
+            return v is long l && l >= int.MinValue && l <= int.MaxValue && Narrow(ordinal) ? (object)(int)l : v;
+        }
+        public override int GetValues(object[] values)
+        {
+            int n = Math.Min(values.Length, FieldCount);
+            for (int i = 0; i < n; i++) values[i] = GetValue(i);
+            return n;
+        }
+
+        // SQL Server reads INT columns (identity columns too), COUNT and CAST(... AS int) as int; SQLite gives 64-bit
+        // integers for its INTEGER (identity) columns and for expressions: those read as Int32 here, a declared BIGINT stays Int64.
+        private bool Narrow(int ordinal) =>
+            _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
         public override bool IsDBNull(int ordinal) => _r.IsDBNull(ordinal);
         public override DataTable GetSchemaTable() => _r.GetSchemaTable();
 

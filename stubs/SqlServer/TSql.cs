@@ -116,11 +116,37 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
+            s = UpdateFrom(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
             s = Regex.Replace(s, "\\+\\s*(\u0001\\d+\u0002)", "|| $1");
             if (s.Trim().Trim(';').Trim() == "") s = "SELECT 1 WHERE 0";
             return Unmask(s, lits);
+        }
+
+        /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (T-SQL's update
+        /// through an alias): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ... WHERE c2 AND ... AND (w). Other text stays.</summary>
+        private static string UpdateFrom(string s)
+        {
+            string body = s.Trim().TrimEnd(';');
+            if (body.Contains(";")) return s;
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
+            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            string set = m.Groups[2].Value, joins = m.Groups[5].Value;
+            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
+            var from = new List<string>();
+            var conds = new List<string>();
+            foreach (string part in Regex.Split(joins, @"\b(?:INNER\s+)?JOIN\b", I).Where(p => p.Trim() != ""))
+            {
+                var j = Regex.Match(part, @"^\s*(\w+)\s+(?:AS\s+)?(\w+)\s+ON\s+(.*?)\s*$", I | RegexOptions.Singleline);
+                if (!j.Success) return s;
+                from.Add(j.Groups[1].Value + " AS " + j.Groups[2].Value);
+                conds.Add("(" + j.Groups[3].Value + ")");
+            }
+            if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
+            string alias = m.Groups[4].Value;
+            set = Regex.Replace(set, @"(^|,)\s*" + alias + @"\s*\.\s*", "$1 ", I);
+            return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
         }
 
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>

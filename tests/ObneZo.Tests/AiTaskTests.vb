@@ -11,6 +11,8 @@ Public Class AiTaskTests
     Inherits FreshDatabaseTest
     Implements IDisposable
 
+    Private ReadOnly _userBefore As Integer = LanviVo.C_SharedData.ID_User
+
     Public Sub New()
         MyBase.New("obnezo-ai-")
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
@@ -24,6 +26,7 @@ Public Class AiTaskTests
     Public Shadows Sub Dispose() Implements IDisposable.Dispose
         LanviVo.C_SharedData.DPAPIEnabled = False
         LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+        LanviVo.C_SharedData.ID_User = _userBefore
         AIConfig.ReloadConfiguration()
         MyBase.Dispose()
     End Sub
@@ -175,5 +178,80 @@ Public Class AiTaskTests
             Next
         Next
     End Function
+
+    ''' <summary>Runs act on the first shown form of type T (its members by name), then closes it; open shows it as the program does.</summary>
+    Private Shared Sub OnForm(Of T As Form)(open As Action, act As Action(Of Func(Of String, Object)))
+        Dim failure As Exception = Nothing, done As Boolean = False
+        Dim timer As New Timer() With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If done OrElse f Is Nothing OrElse Not f.Visible Then Return
+                                   done = True
+                                   f.BeginInvoke(New Action(Sub()
+                                                                Try
+                                                                    act(Function(n) Member(f, n))
+                                                                Catch ex As Exception
+                                                                    failure = ex
+                                                                End Try
+                                                                f.Close()
+                                                            End Sub))
+                               End Sub
+        timer.Start()
+        Try
+            open()
+        Finally
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(done)
+    End Sub
+
+    ''' <summary>The user's click on a button: its Click event (PerformClick does nothing where the button reports it cannot be selected).</summary>
+    Private Shared Sub Click(b As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Task_MadeForAnotherUser_IsListedForThem_AndTheyFinishIt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' User 1 makes the task for the other user, as the main window's new-task item opens it.
+        OnForm(Of Global.ObneZo.F_AufgabeNGEdit)(Sub() Global.ObneZo.F_AufgabeNGEdit.RunNew(Nothing, 0),
+            Sub(m)
+                m("teTitle").EditValue = "Polter 12 vermessen"
+                m("tsPrivate").IsOn = False
+                m("lueUserAufgabe").EditValue = idUser2
+                Click(m("btnSave"))
+            End Sub)
+        Dim log = IO.Path.Combine(_dir, "messages.log")
+        Dim rows = DorlaVex.C_Data.Table("SELECT ID, ID_USERS, ID_USERS_AUFGABE, DATUM_FINISH FROM AUFGABE").Rows
+        Assert.True(rows.Count = 1, If(IO.File.Exists(log), IO.File.ReadAllText(log), ""))
+        Dim row = rows(0)
+        Assert.Equal(1, CInt(row("ID_USERS")))
+        Assert.Equal(idUser2, CInt(row("ID_USERS_AUFGABE")))
+        Dim id = CInt(row("ID"))
+
+        ' The other user's task list shows it, open.
+        LanviVo.C_SharedData.ID_User = idUser2
+        Assert.Equal(1, Global.ObneZo.C_AufgabeNG.GetOpenCount())
+        Dim listed As List(Of Global.ObneZo.AufgabeNGItem) = Nothing
+        OnForm(Of Global.ObneZo.F_AufgabeNGView)(Sub()
+                                                     Dim f As New Global.ObneZo.F_AufgabeNGView()
+                                                     f.Run()
+                                                     f.Dispose()
+                                                 End Sub,
+            Sub(m) listed = DirectCast(m("ucList").GetType().GetField("_allItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m("ucList")), List(Of Global.ObneZo.AufgabeNGItem)))
+        Assert.Equal({"Polter 12 vermessen"}, listed.Select(Function(i) i.Title).ToArray())
+
+        ' They open it and set it done: it is finished and no longer open.
+        Dim erledigt = CInt(DorlaVex.C_Data.Table("SELECT ID FROM T_AUFGABE_STATUS WHERE IST_ERLEDIGT = 1").Rows(0)(0))
+        OnForm(Of Global.ObneZo.F_AufgabeNGEdit)(Sub() Global.ObneZo.F_AufgabeNGEdit.RunEdit(id),
+            Sub(m)
+                m("icbStatus").EditValue = erledigt
+                Click(m("btnSave"))
+            End Sub)
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_FINISH FROM AUFGABE WHERE ID = " & id).Rows(0)(0)), If(IO.File.Exists(log), IO.File.ReadAllText(log), ""))
+        Assert.Equal(0, Global.ObneZo.C_AufgabeNG.GetOpenCount())
+    End Sub
 
 End Class
