@@ -3,7 +3,7 @@
 -- (ID_PARTNER, with short name, name and whether a photo is there), the task's status, its last message and the number
 -- of its messages the user has not read (C_MessageNG.MapAufgabeChat).
 SELECT C.ID AS ID_CHAT, A.ID AS ID_AUFGABE, A.TITEL, A.ID_USERS, A.ID_USERS_AUFGABE, A.DATUM_FINISH,
-       P.ID AS ID_PARTNER, P.KURZ, P.NAME AS LANG, CAST(CASE WHEN P.FOTO IS NULL THEN 0 ELSE 1 END AS bit) AS HAS_FOTO,
+       P.ID AS ID_PARTNER, P.KURZ, P.LANG, CAST(CASE WHEN P.FOTO IS NULL THEN 0 ELSE 1 END AS bit) AS HAS_FOTO,
        S.LANG AS STATUS_NAME,
        (SELECT MAX(M.DATUM) FROM MESSAGE M WHERE M.ID_MESSAGE_CHAT = C.ID) AS LAST_DATUM,
        (SELECT COUNT(*) FROM MESSAGE M INNER JOIN MESSAGE_USERS MU ON MU.ID_MESSAGE = M.ID

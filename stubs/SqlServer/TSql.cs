@@ -117,6 +117,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
             s = UpdateFrom(s);
+            s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
             s = Regex.Replace(s, "\\+\\s*(\u0001\\d+\u0002)", "|| $1");
@@ -147,6 +148,17 @@ namespace Microsoft.Data.SqlClient
             string alias = m.Groups[4].Value;
             set = Regex.Replace(set, @"(^|,)\s*" + alias + @"\s*\.\s*", "$1 ", I);
             return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+        }
+
+        /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's
+        /// INSERT ... RETURNING a, b (the new row's values as a result). Other text stays.</summary>
+        private static string OutputInserted(string s)
+        {
+            string body = s.Trim().TrimEnd(';');
+            if (body.Contains(";")) return s;
+            var m = Regex.Match(body, @"^(INSERT\s+INTO\s+[\w""]+\s*(?:\([^()]*\))?\s*)OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)\s+(.*)$", I | RegexOptions.Singleline);
+            if (!m.Success) return s;
+            return m.Groups[1].Value + m.Groups[3].Value + " RETURNING " + Regex.Replace(m.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
         }
 
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>

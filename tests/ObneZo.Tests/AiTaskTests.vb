@@ -254,4 +254,39 @@ Public Class AiTaskTests
         Assert.Equal(0, Global.ObneZo.C_AufgabeNG.GetOpenCount())
     End Sub
 
+    <Fact>
+    Public Sub Message_Sent_IsInTheOtherUsersInbox_AndReadThere()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' User 1 writes to the other user, as the message window's new item opens the form.
+        OnForm(Of Global.ObneZo.F_MessageNew)(Sub()
+                                                  Dim f As New Global.ObneZo.F_MessageNew()
+                                                  f.Run()
+                                                  f.Dispose()
+                                              End Sub,
+            Sub(m)
+                Dim users = DirectCast(m("tlUser"), DevExpress.XtraTreeList.TreeList)
+                users.Nodes(0).Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().Single(Function(n) CInt(n.Tag) = idUser2).Checked = True
+                m("ucrMessage").Value = "Polter 12 ist abgefahren"
+                m("bbiSend").PerformClick()
+            End Sub)
+
+        ' The other user's inbox holds it, unread; they open it to reply, which reads it.
+        LanviVo.C_SharedData.ID_User = idUser2
+        Dim inbox As System.Data.DataTable = Nothing
+        OnForm(Of Global.ObneZo.F_Message)(Sub()
+                                               Dim f As New Global.ObneZo.F_Message()
+                                               f.Run()
+                                               f.Dispose()
+                                           End Sub,
+            Sub(m)
+                inbox = DirectCast(m("gcInbox").DataSource, System.Data.DataTable).Copy()
+                OnForm(Of Global.ObneZo.F_MessageReplay)(Sub() m("bbiReplayMsg").PerformClick(), Sub(r) Return)
+            End Sub)
+        Dim row = inbox.Rows.Cast(Of System.Data.DataRow)().Single()
+        Assert.Contains("Polter 12 ist abgefahren", row("TEXT").ToString)
+        Assert.True(IsDBNull(row("DATUM_READ")))
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_READ FROM MESSAGE_USERS WHERE ID_USERS = " & idUser2).Rows(0)(0)))
+    End Sub
+
 End Class
