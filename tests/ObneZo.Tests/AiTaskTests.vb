@@ -1,0 +1,292 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports ObneZo.MidetorAI_Entity
+Imports ObneZo.MidetorAI_Service
+
+''' <summary>
+''' 028's AI assistant and AI selection against the stand-in AI endpoint (stubs/AIEndpoint, on 127.0.0.1), and its
+''' tasks and messages, on a fresh stand-in database (made from db/) in a temp folder.
+''' </summary>
+Public Class AiTaskTests
+    Inherits FreshDatabaseTest
+    Implements IDisposable
+
+    Private ReadOnly _userBefore As Integer = LanviVo.C_SharedData.ID_User
+
+    Public Sub New()
+        MyBase.New("obnezo-ai-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        ' As the login sets them on an installation with a master password (C_Password's DPAPI start).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+    End Sub
+
+    Public Shadows Sub Dispose() Implements IDisposable.Dispose
+        LanviVo.C_SharedData.DPAPIEnabled = False
+        LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+        LanviVo.C_SharedData.ID_User = _userBefore
+        AIConfig.ReloadConfiguration()
+        MyBase.Dispose()
+    End Sub
+
+    ''' <summary>Points the AI settings at the endpoint, with a key stored as the settings keep it.</summary>
+    Private Shared Sub UseEndpoint(ep As AIEndpoint.ChatEndpoint, provider As AIProviderType, keyOption As String, modelOption As String)
+        LanviVo.C_Optionen.SetText("AI_PROVIDER", CStr(CInt(provider)))
+        LanviVo.C_Optionen.SetText("AI_ENDPOINT", ep.Url)
+        LanviVo.C_Optionen.SetText(keyOption, LanreTo.C_Password.PasswordEncryptSet("local-key", "<encryption-password>", "<encryption-vector>"))
+        LanviVo.C_Optionen.SetText(modelOption, "local-model")
+        AIConfig.ReloadConfiguration()
+    End Sub
+
+    Private Shared Function Member(o As Object, name As String) As Object
+        Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
+    End Function
+
+    <Fact>
+    Public Sub Assistant_QuestionNamingATool_RunsTheToolOnTheDatabase_AndShowsTheAnswer()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'FA', N'Forst A', N'Freiburg')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'FB', N'Forst B', N'Freiburg')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'SC', N'Säge C', N'Basel')")
+        Using ep As New AIEndpoint.ChatEndpoint()
+            UseEndpoint(ep, AIProviderType.OpenAI, "AI_OPENAI_KEY", "AI_OPENAI_MODEL")
+            Dim shown As List(Of ChatUIMessage) = Nothing
+            Dim failure As Exception = Nothing
+            Using host As New Form() With {.ShowInTaskbar = False}
+                AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                    Sub()
+                        Try
+                            ' As F_Main_Ribb's assistant item opens it.
+                            Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
+                            Dim chat = DirectCast(Member(f, "ucAIAssistantChat1"), Global.ObneZo.ucAIAssistantChat)
+                            AddHandler chat.PromptProcessing, Sub(s, e)
+                                                                  If e.Action <> "END" Then Return
+                                                                  shown = chat.GetDisplayedMessages()
+                                                                  f.Close()
+                                                                  host.Close()
+                                                              End Sub
+                            Dim edit = DirectCast(Member(chat, "messageEdit"), Control)
+                            edit.Text = "Wie viele Adressen in Freiburg? execute_sql {""sql"":""SELECT COUNT(*) AS ANZAHL FROM ADR WHERE ORT = N'Freiburg'""}"
+                            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(edit, {New KeyEventArgs(Keys.Enter)})
+                        Catch ex As Exception
+                            failure = ex
+                            host.Close()
+                        End Try
+                    End Sub))
+                Dim timer As New Timer() With {.Interval = 60000}
+                AddHandler timer.Tick, Sub() host.Close()
+                timer.Start()
+                Application.Run(host)
+                timer.Dispose()
+            End Using
+            If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+            Assert.NotNull(shown)
+            ' The question went out, the tool's call came back and ran, and its result went out for the answer.
+            Assert.Equal(2, ep.Requests)
+            Dim answer = shown.Last(Function(m) m.IsIncoming AndAlso Not m.IsSystem)
+            Assert.Contains("execute_sql", answer.Text)
+            Assert.Matches("ANZAHL\D+2\b", answer.Text)
+            ' The turn is kept as the user's session: question and answer.
+            Dim saved = DorlaVex.C_Data.Table("SELECT S.ID_USERS, S.ANZ_FRAGEN, M.ROLLE FROM AI_CHAT_SESSION S JOIN AI_CHAT_MESSAGE M ON M.ID_AI_CHAT_SESSION = S.ID ORDER BY M.LDNR")
+            Assert.Equal({"user", "assistant"}, saved.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("ROLLE").ToString).ToArray())
+            Assert.Equal(1, CInt(saved.Rows(0)("ID_USERS")))
+            Assert.Equal(1, CInt(saved.Rows(0)("ANZ_FRAGEN")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Selektion_SuggestAndApply_GivesTheTokensThatSelectTheAddresses()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-AI-02', N'Daten an den KI-Anbieter übermitteln?', N'Send data to the AI provider?')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, LESEN_1, LESEN_2, LESEN_3, LESEN_4, SCHREIBEN_0, SCHREIBEN_1, SCHREIBEN_2, SCHREIBEN_3, SCHREIBEN_4) VALUES (N'HIZ_AI', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HIZ_AI', 1, 1)") ' the user may use the AI
+        ' The address columns from 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        useNew.SetValue(Nothing, True)
+        Dim log = Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing) ' the disclaimer's boxes are shown: the user says Yes
+        Using ep As New AIEndpoint.ChatEndpoint()
+            UseEndpoint(ep, AIProviderType.Gallebex, "AI_CHAT_GALLEBEX_KEY", "AI_CHAT_GALLEBEX_MODEL")
+            Dim tokens As String = "", id As Integer = 0, ok As Boolean = False, shown As String = ""
+            Dim failure As Exception = Nothing
+            Try
+                Using host As New Form() With {.ShowInTaskbar = False}
+                    Dim field = Function(o As Object, n As String) o.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+                    Dim asked As Boolean = False, started As Date = Now
+                    Dim user As New Timer() With {.Interval = 200}
+                    AddHandler user.Tick, Sub()
+                                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                  If (Now - started).TotalSeconds > 60 AndAlso f IsNot host Then
+                                                      f.Close() ' no answer: the test fails instead of waiting
+                                                  ElseIf TypeOf f Is Global.ObneZo.F_AI_Selektion Then
+                                                      If Not asked Then
+                                                          asked = True
+                                                          DirectCast(field(f, "mePrompt"), Control).Text = "Adressen in Bonn: return_selektion {""conditions"":[{""columnId"":12,""op"":""eq"",""value"":""Bonn"",""orWithPrevious"":false}]}"
+                                                          Dim b = DirectCast(field(f, "btnVorschlagen"), Button)
+                                                          f.BeginInvoke(New Action(AddressOf b.PerformClick)) ' the click's boxes open after this tick
+                                                      ElseIf DirectCast(field(f, "btnAnwenden"), Button).Enabled Then
+                                                          shown = DirectCast(field(f, "meErgebnis"), Control).Text
+                                                          DirectCast(field(f, "btnAnwenden"), Button).PerformClick()
+                                                      End If
+                                                  ElseIf f IsNot host Then
+                                                      ' A question box: Yes.
+                                                      Dim yes = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text.Replace("&", "") = "Yes")
+                                                      If yes IsNot Nothing Then f.BeginInvoke(New Action(AddressOf yes.PerformClick))
+                                                  End If
+                                              Next
+                                          End Sub
+                    AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                        Sub()
+                            Try
+                                user.Start()
+                                ' As F_Main_Ribb's KI selection item opens it on the address node.
+                                ok = Global.ObneZo.F_AI_Selektion.Run(host, "ADR", "ADR", tokens, id)
+                            Catch ex As Exception
+                                failure = ex
+                            End Try
+                            user.Stop()
+                            host.Close()
+                        End Sub))
+                    Application.Run(host)
+                    user.Dispose()
+                End Using
+            Finally
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+                useNew.SetValue(Nothing, before)
+            End Try
+            If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+            Assert.True(ok, shown)
+            Assert.Equal("12|1|Bonn", tokens)
+            Assert.Equal(0, id)
+            Assert.Contains("Bonn", shown)
+            ' The tokens select the address the user asked for.
+            Dim from As String = "", where As String = ""
+            WfpNGgen.C_Selection.MainFromWhere("ADR", from, where, 1)
+            WfpNGgen.C_Sel.KonvToSQL(tokens, "ADR", from, where)
+            Assert.Equal("Müller", DorlaVex.C_Data.Table("SELECT ADR.NAME FROM " & from & " WHERE " & where).Rows.Cast(Of System.Data.DataRow)().Single()(0).ToString)
+        End Using
+    End Sub
+
+    Private Shared Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d In AllControls(child)
+                Yield d
+            Next
+        Next
+    End Function
+
+    ''' <summary>Runs act on the first shown form of type T (its members by name), then closes it; open shows it as the program does.</summary>
+    Private Shared Sub OnForm(Of T As Form)(open As Action, act As Action(Of Func(Of String, Object)))
+        Dim failure As Exception = Nothing, done As Boolean = False
+        Dim timer As New Timer() With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If done OrElse f Is Nothing OrElse Not f.Visible Then Return
+                                   done = True
+                                   f.BeginInvoke(New Action(Sub()
+                                                                Try
+                                                                    act(Function(n) Member(f, n))
+                                                                Catch ex As Exception
+                                                                    failure = ex
+                                                                End Try
+                                                                f.Close()
+                                                            End Sub))
+                               End Sub
+        timer.Start()
+        Try
+            open()
+        Finally
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(done)
+    End Sub
+
+    ''' <summary>The user's click on a button: its Click event (PerformClick does nothing where the button reports it cannot be selected).</summary>
+    Private Shared Sub Click(b As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Task_MadeForAnotherUser_IsListedForThem_AndTheyFinishIt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' User 1 makes the task for the other user, as the main window's new-task item opens it.
+        OnForm(Of Global.ObneZo.F_AufgabeNGEdit)(Sub() Global.ObneZo.F_AufgabeNGEdit.RunNew(Nothing, 0),
+            Sub(m)
+                m("teTitle").EditValue = "Polter 12 vermessen"
+                m("tsPrivate").IsOn = False
+                m("lueUserAufgabe").EditValue = idUser2
+                Click(m("btnSave"))
+            End Sub)
+        Dim log = IO.Path.Combine(_dir, "messages.log")
+        Dim rows = DorlaVex.C_Data.Table("SELECT ID, ID_USERS, ID_USERS_AUFGABE, DATUM_FINISH FROM AUFGABE").Rows
+        Assert.True(rows.Count = 1, If(IO.File.Exists(log), IO.File.ReadAllText(log), ""))
+        Dim row = rows(0)
+        Assert.Equal(1, CInt(row("ID_USERS")))
+        Assert.Equal(idUser2, CInt(row("ID_USERS_AUFGABE")))
+        Dim id = CInt(row("ID"))
+
+        ' The other user's task list shows it, open.
+        LanviVo.C_SharedData.ID_User = idUser2
+        Assert.Equal(1, Global.ObneZo.C_AufgabeNG.GetOpenCount())
+        Dim listed As List(Of Global.ObneZo.AufgabeNGItem) = Nothing
+        OnForm(Of Global.ObneZo.F_AufgabeNGView)(Sub()
+                                                     Dim f As New Global.ObneZo.F_AufgabeNGView()
+                                                     f.Run()
+                                                     f.Dispose()
+                                                 End Sub,
+            Sub(m) listed = DirectCast(m("ucList").GetType().GetField("_allItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m("ucList")), List(Of Global.ObneZo.AufgabeNGItem)))
+        Assert.Equal({"Polter 12 vermessen"}, listed.Select(Function(i) i.Title).ToArray())
+
+        ' They open it and set it done: it is finished and no longer open.
+        Dim erledigt = CInt(DorlaVex.C_Data.Table("SELECT ID FROM T_AUFGABE_STATUS WHERE IST_ERLEDIGT = 1").Rows(0)(0))
+        OnForm(Of Global.ObneZo.F_AufgabeNGEdit)(Sub() Global.ObneZo.F_AufgabeNGEdit.RunEdit(id),
+            Sub(m)
+                m("icbStatus").EditValue = erledigt
+                Click(m("btnSave"))
+            End Sub)
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_FINISH FROM AUFGABE WHERE ID = " & id).Rows(0)(0)), If(IO.File.Exists(log), IO.File.ReadAllText(log), ""))
+        Assert.Equal(0, Global.ObneZo.C_AufgabeNG.GetOpenCount())
+    End Sub
+
+    <Fact>
+    Public Sub Message_Sent_IsInTheOtherUsersInbox_AndReadThere()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' User 1 writes to the other user, as the message window's new item opens the form.
+        OnForm(Of Global.ObneZo.F_MessageNew)(Sub()
+                                                  Dim f As New Global.ObneZo.F_MessageNew()
+                                                  f.Run()
+                                                  f.Dispose()
+                                              End Sub,
+            Sub(m)
+                Dim users = DirectCast(m("tlUser"), DevExpress.XtraTreeList.TreeList)
+                users.Nodes(0).Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().Single(Function(n) CInt(n.Tag) = idUser2).Checked = True
+                m("ucrMessage").Value = "Polter 12 ist abgefahren"
+                m("bbiSend").PerformClick()
+            End Sub)
+
+        ' The other user's inbox holds it, unread; they open it to reply, which reads it.
+        LanviVo.C_SharedData.ID_User = idUser2
+        Dim inbox As System.Data.DataTable = Nothing
+        OnForm(Of Global.ObneZo.F_Message)(Sub()
+                                               Dim f As New Global.ObneZo.F_Message()
+                                               f.Run()
+                                               f.Dispose()
+                                           End Sub,
+            Sub(m)
+                inbox = DirectCast(m("gcInbox").DataSource, System.Data.DataTable).Copy()
+                OnForm(Of Global.ObneZo.F_MessageReplay)(Sub() m("bbiReplayMsg").PerformClick(), Sub(r) Return)
+            End Sub)
+        Dim row = inbox.Rows.Cast(Of System.Data.DataRow)().Single()
+        Assert.Contains("Polter 12 ist abgefahren", row("TEXT").ToString)
+        Assert.True(IsDBNull(row("DATUM_READ")))
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_READ FROM MESSAGE_USERS WHERE ID_USERS = " & idUser2).Rows(0)(0)))
+    End Sub
+
+End Class
