@@ -10,6 +10,8 @@ Imports Xunit
 Public Class ObneZoMainWalkTests
     Inherits FreshDatabaseTest
 
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
     Public Sub New()
         MyBase.New("obnezo-walk-")
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
@@ -45,6 +47,8 @@ Public Class ObneZoMainWalkTests
 
     Public Overrides Sub Dispose()
         GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        If File.Exists(_iniBefore) Then CyvaTra.C_XML.IniXmlConfigOpen(_iniBefore)
         MyBase.Dispose()
     End Sub
 
