@@ -84,7 +84,6 @@ Public Class ObneZoMainWalkTests
             pStep()
             Application.DoEvents()
         Catch ex As Exception
-            File.AppendAllText("/tmp/walk-ex.txt", pWhat & ": " & ex.ToString & vbLf) 'TEMPDEBUG
             Dim inner As Exception = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
             pFailures.Add(pWhat & ": " & inner.Message.Replace(Environment.NewLine, " ").Replace(vbLf, " ") & " @ " & inner.StackTrace.Split(CChar(vbLf)).FirstOrDefault(Function(l) Not l.Contains(" DevExpress.") AndAlso Not l.Contains(" System.") AndAlso Not l.Contains(" Microsoft.") AndAlso Not l.Contains(" Mono.")))
         End Try
