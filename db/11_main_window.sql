@@ -55,10 +55,6 @@ ALTER TABLE USERS ADD BEV_CERTIFIC_PATH NVARCHAR(500) NULL
 GO
 ALTER TABLE USERS ADD BEV_PASSWORD NVARCHAR(255) NULL
 GO
-ALTER TABLE USERS ADD EMAILIMPORT_TAGE INT NULL
-GO
-ALTER TABLE USERS ADD FOTO VARBINARY(MAX) NULL
-GO
 ALTER TABLE USERS ADD GLOBAL_MODEL BIT NOT NULL DEFAULT 0
 GO
 ALTER TABLE USERS ADD SUBLEVELS_MODELL BIT NOT NULL DEFAULT 0
@@ -91,8 +87,6 @@ ALTER TABLE USERS ADD UNTERSCHRIFT VARBINARY(MAX) NULL
 GO
 ALTER TABLE USERS ADD UNTERSCHRIFT_BEZEICHNUNG NVARCHAR(255) NULL
 GO
-ALTER TABLE USERS ADD VERSANDPROFIL BIT NOT NULL DEFAULT 0
-GO
 -- The logistics mail queue (C_LogistikJALVEVIA_Comm queues records to mail; the main window's start asks to send what
 -- is left; F_BRIRIVO_EmailSend sends and marks them).
 CREATE TABLE JALVEVIA_MAIL_QUEUE (
@@ -108,9 +102,7 @@ CREATE TABLE JALVEVIA_MAIL_QUEUE (
 )
 GO
 -- The AI options that C_Optionen.GetDouble reads by name (a missing row is an error there): not set, as a fresh
--- installation has them (AIConfig and the chat's file limit keep their defaults).
-INSERT INTO OPTIONEN (PROPERTY, DOUBLE_VALUE) VALUES (N'AI_TEMPERATURE', NULL)
-GO
+-- installation has them (AIConfig and the chat's file limit keep their defaults); AI_TEMPERATURE is in 11_ai_tasks.sql.
 INSERT INTO OPTIONEN (PROPERTY, DOUBLE_VALUE) VALUES (N'AI_CHAT_MAX_FILE', NULL)
 GO
 -- The captions of an address category in the offer and contract nodes of the navigation and their lists.
