@@ -157,7 +157,11 @@ namespace Microsoft.Data.SqlClient
             {
                 var reader = cmd.ExecuteReader(behavior & ~CommandBehavior.CloseConnection);
                 SetReturnValue();
-                return new SqlDataReader(reader, cmd, (behavior & CommandBehavior.CloseConnection) != 0 ? Connection : null);
+                var r = new SqlDataReader(reader, cmd, (behavior & CommandBehavior.CloseConnection) != 0 ? Connection : null);
+                // A column given as CAST(... AS bit) AS name reads as a bit column (Boolean), as on SQL Server.
+                foreach (Match m in Regex.Matches(CommandText ?? "", @"\bCAST\s*\(\s*[^()]*?\s+AS\s+BIT\s*\)\s*(?:AS\s+)?\[?(\w+)", RegexOptions.IgnoreCase))
+                    r.BitColumns.Add(m.Groups[1].Value);
+                return r;
             }
             catch (SqliteException ex)
             {

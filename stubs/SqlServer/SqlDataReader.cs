@@ -36,7 +36,10 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
+        /// <summary>The names of the columns that the query casts to bit.</summary>
+        internal readonly System.Collections.Generic.HashSet<string> BitColumns = new System.Collections.Generic.HashSet<string>(StringComparer.OrdinalIgnoreCase);
+        private bool Bit(int ordinal) => BitColumns.Count > 0 && BitColumns.Contains(_r.GetName(ordinal)) && _r.GetFieldType(ordinal) == typeof(long);
+        public override Type GetFieldType(int ordinal) => Bit(ordinal) ? typeof(bool) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -48,6 +51,7 @@ namespace Microsoft.Data.SqlClient
         public override object GetValue(int ordinal)
         {
             object v = _r.GetValue(ordinal);
+            if (v is long b && Bit(ordinal)) return b != 0;
             return v is long l && l >= int.MinValue && l <= int.MaxValue && Narrow(ordinal) ? (object)(int)l : v;
         }
         public override int GetValues(object[] values)

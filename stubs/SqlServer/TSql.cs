@@ -111,6 +111,8 @@ namespace Microsoft.Data.SqlClient
                 // Only a type after a column name: a column named TEXT keeps its name.
                 s = Regex.Replace(s, @"(?<=[\w""]\s+)\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", I);
                 s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
+                // The filegroup the table is stored in (ON [PRIMARY]): SQLite has one file.
+                s = Regex.Replace(s, @"\)\s*ON\s+(\[PRIMARY\]|""PRIMARY""|PRIMARY)\s*;?\s*$", ")", I);
             }
             s = TempTables(s, lits);
             s = StuffForXmlPath(s);

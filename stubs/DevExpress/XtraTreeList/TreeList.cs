@@ -205,9 +205,13 @@ namespace DevExpress.XtraTreeList
             {
                 if (value == focusedNode) return;
                 var old = focusedNode;
-                var before = new BeforeFocusNodeEventArgs(old, value);
-                BeforeFocusNode?.Invoke(this, before);
-                if (!before.CanFocus) return;
+                // A tree without a focused node (its first node just added) has no focus to keep there.
+                if (old != null)
+                {
+                    var before = new BeforeFocusNodeEventArgs(old, value);
+                    BeforeFocusNode?.Invoke(this, before);
+                    if (!before.CanFocus) return;
+                }
                 focusedNode = value;
                 syncing = true;
                 try { SelectedNode = value?.View; }
