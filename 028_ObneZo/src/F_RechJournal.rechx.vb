@@ -9,7 +9,8 @@ Partial Public Class F_RechJournal
         Dim strSelected As String = bsiSepaXSD.Name
         bsiSepaXSD.ItemLinks.Clear()
         For Each strXsd As String In {"pain.008.001.02.xsd", "pain.008.001.08.xsd", "pain.008.002.02.xsd", "pain.008.001.02_GBIC_3.xsd", "pain.008.001.08_GBIC_5.xsd",
-                                      "ISO.pain.001.001.03.austrian.003.xsd", "ISO.pain.001.001.03.austrian.004.xsd", "pain.001.001.09_GBIC_5.xsd", "pain.001.001.09.xsd"}
+                                      "ISO.pain.001.001.03.austrian.003.xsd", "ISO.pain.001.001.03.austrian.004.xsd", "pain.001.002.03.xsd", "pain.001.001.03_GBIC_3.xsd",
+                                      "pain.001.001.09_GBIC_5.xsd", "pain.001.001.09.xsd"}
             If IO.File.Exists(IO.Path.Combine("SepaXSD", strXsd)) Then
                 Dim bbiXsd As New DevExpress.XtraBars.BarButtonItem With {.Caption = strXsd, .Name = strXsd}
                 AddHandler bbiXsd.ItemClick, Sub(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
