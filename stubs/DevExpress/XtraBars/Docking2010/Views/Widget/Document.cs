@@ -33,7 +33,6 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             ColumnIndex = below ? t.ColumnIndex : t.ColumnIndex + t.ColumnSpan;
             RowIndex = below ? t.RowIndex + t.RowSpan : t.RowIndex;
         }
-        public object Tag { get; set; }
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public DocumentProperties Properties { get; } = new DocumentProperties();
         public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
@@ -42,7 +41,18 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public void RaiseCustomButtonClick(IButton button) { CustomButtonClick?.Invoke(this, new ButtonEventArgs(button)); }
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;
-        internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); }
-        internal void RaiseRestored() { Restored?.Invoke(this, System.EventArgs.Empty); }
+        /// <summary>Maximized: the handlers set up MaximizedControl, then it is shown over the view (in the view's container,
+        /// filling it); restored: it is taken away before the handlers run (a handler may maximize again).</summary>
+        internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); ShowMaximized(true); }
+        internal void RaiseRestored() { ShowMaximized(false); Restored?.Invoke(this, System.EventArgs.Empty); }
+        void ShowMaximized(bool show)
+        {
+            Control container = Control?.Parent?.Parent?.Parent;
+            if (MaximizedControl == null || container == null) return;
+            if (!show) { container.Controls.Remove(MaximizedControl); return; }
+            MaximizedControl.Dock = DockStyle.Fill;
+            if (MaximizedControl.Parent != container) container.Controls.Add(MaximizedControl);
+            MaximizedControl.BringToFront();
+        }
     }
 }

@@ -1,0 +1,121 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24: timber contracts (028 F_Vertrag) and forest-care contracts (017 F_Waldpflegevertrag), opened as the main
+''' window's nodes open them (C_Main_TreeView), on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class VertragJobsTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("vertrag-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Return o.GetType().GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Function Messages() As String
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Return If(File.Exists(log), File.ReadAllText(log), "")
+    End Function
+
+    ''' <summary>A contract of the category KAUF that the user may write (its node's rights), opened with the node's Bearbeiten.</summary>
+    Private Sub InContract(pSteps As Action(Of Global.ObneZo.F_Vertrag))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KAUF', N'Kauf', N'KAUF', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'V-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'HOLZVERTRAGE_KAUF', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HOLZVERTRAGE_KAUF', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "HOLZVERTRAGE_KAUF", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Vertrag)().Single()
+        ' Its documents are laid out once it is shown.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               If M(f, "docMengen").Control Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                                   f.Dispose() ' an edit left open would keep it from closing
+                                   Exit Sub
+                               End Try
+                               f.Close()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>Maximizes or restores a document of the contract as its header buttons do.</summary>
+    Private Shared Sub Doc(f As Form, d As Object, pMaximize As Boolean)
+        DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, CType(d.Control.Parent, Control).Handle, If(pMaximize, &HF030, &HF120))
+    End Sub
+
+    <Fact>
+    Public Sub F_Vertrag_QuantityAndDeduction_SavedAndChanged_ThenTheContractDeleted()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ABSCHLAG_TYP (ID, KURZ, LANG, IST_PROZENT, MENGE_AUS) VALUES (1, 'RAB', 'Rabatt', 1, 'SUMME')")
+        InContract(
+            Sub(f)
+                ' The quantities: a new line with its wood kind, saved; then its amount changed.
+                Dim dm = M(f, "docMengen")
+                Doc(f, dm, True)
+                Dim uq = dm.MaximizedControl
+                Click(uq, "bbiNeu")
+                M(uq, "uctBezeichnung").Value = "Fichte Abschnitte"
+                M(uq, "ucnMenge").Value = "120"
+                M(uq, "uchMe").ValueID = "1"
+                M(uq, "uchMe").Value = "fm"
+                M(uq, "uctHolzart").Value = "FI"
+                Click(uq, "bbiSpeichern")
+                Click(uq, "bbiBearbeiten")
+                M(uq, "ucnMenge").Value = "150"
+                Click(uq, "bbiSpeichern")
+                Doc(f, dm, False)
+                ' The deductions: a line saved, then its value changed.
+                Dim da = M(f, "docAbschlag")
+                Doc(f, da, True)
+                Dim ua = da.MaximizedControl
+                Click(ua, "bbiBearbeiten")
+                M(ua, "sbAdd").PerformClick()
+                Dim gv = M(ua, "gvMain")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "ID_T_ABSCHLAG_TYP", 1)
+                gv.SetRowCellValue(gv.FocusedRowHandle, "BEZEICHNUNG", "Rabatt")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "WERT", 2D)
+                Click(ua, "bbiSpeichern")
+                Click(ua, "bbiBearbeiten")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "WERT", 3D)
+                Click(ua, "bbiSpeichern")
+                Doc(f, da, False)
+            End Sub)
+        Dim q = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, MENGE, SELEKTION_NG FROM VERTRAG_MENGEN WHERE ID_VERTRAG = 1")
+        Assert.Equal(1, q.Rows.Count)
+        Assert.Equal(150D, CDec(q.Rows(0)("MENGE")))
+        Assert.Equal("57|8|FI", q.Rows(0)("SELEKTION_NG").ToString)
+        Dim a = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, WERT FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = 1")
+        Assert.Equal(1, a.Rows.Count)
+        Assert.Equal(3D, CDec(a.Rows(0)("WERT")))
+        ' The node's Löschen: asked once, the contract goes with its lines.
+        Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "HOLZVERTRAGE_KAUF", "1"))
+        Assert.Contains("SI-GL-01", Messages())
+        For Each t In {"VERTRAG_KOPF WHERE ID = 1", "VERTRAG_MENGEN WHERE ID_VERTRAG = 1", "VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = 1"}
+            Assert.Equal(0, DorlaVex.C_Data.Table("SELECT * FROM " & t).Rows.Count)
+        Next
+    End Sub
+
+End Class
