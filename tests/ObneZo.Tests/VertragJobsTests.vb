@@ -53,6 +53,7 @@ Public Class VertragJobsTests
                                    Exit Sub
                                End Try
                                f.Close()
+                               If f.Visible Then failure = New Exception("the contract stayed open; messages: " & Messages()) : f.Dispose()
                            End Sub
         t.Start()
         Application.Run(f)
@@ -116,6 +117,30 @@ Public Class VertragJobsTests
         For Each t In {"VERTRAG_KOPF WHERE ID = 1", "VERTRAG_MENGEN WHERE ID_VERTRAG = 1", "VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = 1"}
             Assert.Equal(0, DorlaVex.C_Data.Table("SELECT * FROM " & t).Rows.Count)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub F_Vertrag_QuantityLine_LengthToBelowLengthFrom_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        InContract(
+            Sub(f)
+                Dim dm = M(f, "docMengen")
+                Doc(f, dm, True)
+                Dim uq = dm.MaximizedControl
+                Click(uq, "bbiNeu")
+                M(uq, "uctBezeichnung").Value = "Fichte lang"
+                M(uq, "ucnMenge").Value = "80"
+                M(uq, "uchMe").ValueID = "1"
+                M(uq, "uchMe").Value = "fm"
+                M(uq, "ucnLaengeVon").Value = "12"
+                M(uq, "ucnLaengeBis").Value = "8"
+                Click(uq, "bbiSpeichern")
+                Assert.True(uq.IsEditing)
+                Click(uq, "bbiAbbrechen")
+                Doc(f, dm, False)
+            End Sub)
+        Assert.Contains("FE-GL-35", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_MENGEN").Rows.Count)
     End Sub
 
 End Class
