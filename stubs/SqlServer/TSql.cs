@@ -90,8 +90,8 @@ namespace Microsoft.Data.SqlClient
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
-            // INSERT ... VALUES (...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
-            s = Regex.Replace(s, "\\)\\s*(SELECT\\s+IDENT_CURRENT\\b)", "); $1", I);
+            // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
+            s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.

@@ -22,7 +22,7 @@ namespace Microsoft.Data.SqlClient
 
         private static readonly string[] DateStyles = {
             "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd", "yyyy-MM-ddTHH:mm:ss.FFFFFFF",
-            "dd.MM.yyyy HH:mm:ss", "dd.MM.yyyy HH:mm", "dd.MM.yyyy", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyy.MM.dd", "dd/MM/yyyy", "HH:mm:ss" };
+            "dd.MM.yyyy HH:mm:ss", "dd.MM.yyyy HH:mm", "dd.MM.yyyy", "d.M.yyyy", "yyyyMMdd", "yyyyMMdd HH:mm:ss", "yyyy.MM.dd", "dd/MM/yyyy", "HH:mm:ss" };
 
         internal static DateTime? ToDate(object v)
         {

@@ -143,4 +143,43 @@ Public Class VertragJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_MENGEN").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub WPV_KOPIE_CopiesTheForestCareContractIntoTheChosenYear_WithItsRecurringPlansAndThatYears()
+        For Each y In {2026, 2027}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_FWJ (KURZ, NUMMER, DATE_FROM, DATE_TO, LDNR) VALUES (N'" & y & "', N'" & y & "', '" & y & "-01-01', '" & y & "-12-31', " & y & ")")
+        Next
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_T_FWJ, BEMERKUNG, LAUFZEITBEGINN) VALUES (N'W-1', 7, 1, N'Pflege Nord', '2026-01-01')")
+        ' Planting in 2026 only, mowing every year, fencing planned for 2027.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_PLAN (ID_WPV_KOPF, BESCHREIBUNG, DATUM_PLAN, JAHR_WIEDERKEHR) VALUES (1, N'Pflanzung', '2026-04-10', 0), (1, N'Mahd', '2026-06-15', 1), (1, N'Zaunbau', '2027-03-01', 0)")
+        ' The node's copy action asks for the year: the user takes 2027.
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               If g Is Nothing OrElse Not g.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   Dim gv = CType(M(g, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                   gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("NUMMER").ToString = "2027")
+                                   M(g, "bOK").PerformClick()
+                               Catch ex As Exception
+                                   failure = ex
+                                   g.Close()
+                               End Try
+                           End Sub
+        Dim ids As String = "1"
+        Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+            t.Start()
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Aktion(main, "WPV_KOPIE", ids))
+            t.Dispose()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the year choice", failure)
+        Assert.Equal("2", ids)
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ADR, ID_T_FWJ, BEMERKUNG, LAUFZEITBEGINN, ID_USERS FROM WPV_KOPF WHERE ID = 2")
+        Assert.Equal("W-1|7|2|Pflege Nord|1", String.Join("|", {k.Rows(0)("NUMMER"), k.Rows(0)("ID_ADR"), k.Rows(0)("ID_T_FWJ"), k.Rows(0)("BEMERKUNG"), k.Rows(0)("ID_USERS")}))
+        Assert.Equal(New Date(2026, 1, 1), CDate(k.Rows(0)("LAUFZEITBEGINN")))
+        Dim p = DorlaVex.C_Data.Table("SELECT BESCHREIBUNG, DATUM_PLAN FROM WPV_PLAN WHERE ID_WPV_KOPF = 2 ORDER BY DATUM_PLAN")
+        Assert.Equal({"Zaunbau 2027-03-01", "Mahd 2027-06-15"}, p.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & CDate(r(1)).ToString("yyyy-MM-dd")).ToArray())
+    End Sub
+
 End Class
