@@ -41,9 +41,10 @@ Public Class VertragJobsTests
         Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "HOLZVERTRAGE_KAUF", 1, False)
         Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Vertrag)().Single()
         ' Its documents are laid out once it is shown.
-        Dim t As New Timer With {.Interval = 100}
+        Dim t As New Timer With {.Interval = 100}, ticks As Integer
         AddHandler t.Tick, Sub()
-                               If M(f, "docMengen").Control Is Nothing Then Exit Sub
+                               ticks += 1
+                               If M(f, "docMengen").Control Is Nothing AndAlso ticks < 100 Then Exit Sub
                                t.Stop()
                                Try
                                    pSteps(f)
@@ -61,7 +62,7 @@ Public Class VertragJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
-    ''' <summary>Maximizes or restores a document of the contract as its header buttons do.</summary>
+    ''' <summary>Maximizes or restores a document of the contract as the form itself posts it.</summary>
     Private Shared Sub Doc(f As Form, d As Object, pMaximize As Boolean)
         DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, CType(d.Control.Parent, Control).Handle, If(pMaximize, &HF030, &HF120))
     End Sub
