@@ -1,0 +1,186 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24: timber contracts (028 F_Vertrag) and forest-care contracts (017 F_Waldpflegevertrag), opened as the main
+''' window's nodes open them (C_Main_TreeView), on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class VertragJobsTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("vertrag-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Return o.GetType().GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Function Messages() As String
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Return If(File.Exists(log), File.ReadAllText(log), "")
+    End Function
+
+    ''' <summary>A contract of the category KAUF that the user may write (its node's rights), opened with the node's Bearbeiten.</summary>
+    Private Sub InContract(pSteps As Action(Of Global.ObneZo.F_Vertrag))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KAUF', N'Kauf', N'KAUF', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'V-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'HOLZVERTRAGE_KAUF', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HOLZVERTRAGE_KAUF', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "HOLZVERTRAGE_KAUF", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Vertrag)().Single()
+        ' Its documents are laid out once it is shown.
+        Dim t As New Timer With {.Interval = 100}, ticks As Integer
+        AddHandler t.Tick, Sub()
+                               ticks += 1
+                               If M(f, "docMengen").Control Is Nothing AndAlso ticks < 100 Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                                   f.Dispose() ' an edit left open would keep it from closing
+                                   Exit Sub
+                               End Try
+                               f.Close()
+                               If f.Visible Then failure = New Exception("the contract stayed open; messages: " & Messages()) : f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>Maximizes or restores a document of the contract as the form itself posts it.</summary>
+    Private Shared Sub Doc(f As Form, d As Object, pMaximize As Boolean)
+        DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, CType(d.Control.Parent, Control).Handle, If(pMaximize, &HF030, &HF120))
+    End Sub
+
+    <Fact>
+    Public Sub F_Vertrag_QuantityAndDeduction_SavedAndChanged_ThenTheContractDeleted()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ABSCHLAG_TYP (ID, KURZ, LANG, IST_PROZENT, MENGE_AUS) VALUES (1, 'RAB', 'Rabatt', 1, 'SUMME')")
+        InContract(
+            Sub(f)
+                ' The quantities: a new line with its wood kind, saved; then its amount changed.
+                Dim dm = M(f, "docMengen")
+                Doc(f, dm, True)
+                Dim uq = dm.MaximizedControl
+                Click(uq, "bbiNeu")
+                M(uq, "uctBezeichnung").Value = "Fichte Abschnitte"
+                M(uq, "ucnMenge").Value = "120"
+                M(uq, "uchMe").ValueID = "1"
+                M(uq, "uchMe").Value = "fm"
+                M(uq, "uctHolzart").Value = "FI"
+                Click(uq, "bbiSpeichern")
+                Click(uq, "bbiBearbeiten")
+                M(uq, "ucnMenge").Value = "150"
+                Click(uq, "bbiSpeichern")
+                Doc(f, dm, False)
+                ' The deductions: a line saved, then its value changed.
+                Dim da = M(f, "docAbschlag")
+                Doc(f, da, True)
+                Dim ua = da.MaximizedControl
+                Click(ua, "bbiBearbeiten")
+                M(ua, "sbAdd").PerformClick()
+                Dim gv = M(ua, "gvMain")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "ID_T_ABSCHLAG_TYP", 1)
+                gv.SetRowCellValue(gv.FocusedRowHandle, "BEZEICHNUNG", "Rabatt")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "WERT", 2D)
+                Click(ua, "bbiSpeichern")
+                Click(ua, "bbiBearbeiten")
+                gv.SetRowCellValue(gv.FocusedRowHandle, "WERT", 3D)
+                Click(ua, "bbiSpeichern")
+                Doc(f, da, False)
+            End Sub)
+        Dim q = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, MENGE, SELEKTION_NG FROM VERTRAG_MENGEN WHERE ID_VERTRAG = 1")
+        Assert.Equal(1, q.Rows.Count)
+        Assert.Equal(150D, CDec(q.Rows(0)("MENGE")))
+        Assert.Equal("57|8|FI", q.Rows(0)("SELEKTION_NG").ToString)
+        Dim a = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, WERT FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = 1")
+        Assert.Equal(1, a.Rows.Count)
+        Assert.Equal(3D, CDec(a.Rows(0)("WERT")))
+        ' The node's Löschen: asked once, the contract goes with its lines.
+        Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "HOLZVERTRAGE_KAUF", "1"))
+        Assert.Contains("SI-GL-01", Messages())
+        For Each t In {"VERTRAG_KOPF WHERE ID = 1", "VERTRAG_MENGEN WHERE ID_VERTRAG = 1", "VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = 1"}
+            Assert.Equal(0, DorlaVex.C_Data.Table("SELECT * FROM " & t).Rows.Count)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub F_Vertrag_QuantityLine_LengthToBelowLengthFrom_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        InContract(
+            Sub(f)
+                Dim dm = M(f, "docMengen")
+                Doc(f, dm, True)
+                Dim uq = dm.MaximizedControl
+                Click(uq, "bbiNeu")
+                M(uq, "uctBezeichnung").Value = "Fichte lang"
+                M(uq, "ucnMenge").Value = "80"
+                M(uq, "uchMe").ValueID = "1"
+                M(uq, "uchMe").Value = "fm"
+                M(uq, "ucnLaengeVon").Value = "12"
+                M(uq, "ucnLaengeBis").Value = "8"
+                Click(uq, "bbiSpeichern")
+                Assert.True(uq.IsEditing)
+                Click(uq, "bbiAbbrechen")
+                Doc(f, dm, False)
+            End Sub)
+        Assert.Contains("FE-GL-35", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_MENGEN").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub WPV_KOPIE_CopiesTheForestCareContractIntoTheChosenYear_WithItsRecurringPlansAndThatYears()
+        For Each y In {2026, 2027}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_FWJ (KURZ, NUMMER, DATE_FROM, DATE_TO, LDNR) VALUES (N'" & y & "', N'" & y & "', '" & y & "-01-01', '" & y & "-12-31', " & y & ")")
+        Next
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_T_FWJ, BEMERKUNG, LAUFZEITBEGINN) VALUES (N'W-1', 7, 1, N'Pflege Nord', '2026-01-01')")
+        ' Planting in 2026 only, mowing every year, fencing planned for 2027.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_PLAN (ID_WPV_KOPF, BESCHREIBUNG, DATUM_PLAN, JAHR_WIEDERKEHR) VALUES (1, N'Pflanzung', '2026-04-10', 0), (1, N'Mahd', '2026-06-15', 1), (1, N'Zaunbau', '2027-03-01', 0)")
+        ' The node's copy action asks for the year: the user takes 2027.
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               If g Is Nothing OrElse Not g.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   Dim gv = CType(M(g, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                   gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("NUMMER").ToString = "2027")
+                                   M(g, "bOK").PerformClick()
+                               Catch ex As Exception
+                                   failure = ex
+                                   g.Close()
+                               End Try
+                           End Sub
+        Dim ids As String = "1"
+        Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+            t.Start()
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Aktion(main, "WPV_KOPIE", ids))
+            t.Dispose()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the year choice", failure)
+        Assert.Equal("2", ids)
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ADR, ID_T_FWJ, BEMERKUNG, LAUFZEITBEGINN, ID_USERS FROM WPV_KOPF WHERE ID = 2")
+        Assert.Equal("W-1|7|2|Pflege Nord|1", String.Join("|", {k.Rows(0)("NUMMER"), k.Rows(0)("ID_ADR"), k.Rows(0)("ID_T_FWJ"), k.Rows(0)("BEMERKUNG"), k.Rows(0)("ID_USERS")}))
+        Assert.Equal(New Date(2026, 1, 1), CDate(k.Rows(0)("LAUFZEITBEGINN")))
+        Dim p = DorlaVex.C_Data.Table("SELECT BESCHREIBUNG, DATUM_PLAN FROM WPV_PLAN WHERE ID_WPV_KOPF = 2 ORDER BY DATUM_PLAN")
+        Assert.Equal({"Zaunbau 2027-03-01", "Mahd 2027-06-15"}, p.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & CDate(r(1)).ToString("yyyy-MM-dd")).ToArray())
+    End Sub
+
+End Class
