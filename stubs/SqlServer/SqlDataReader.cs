@@ -3,6 +3,8 @@ using System;
 using System.Collections;
 using System.Data;
 using System.Data.Common;
+using System.Collections.Generic;
+using System.Text.RegularExpressions;
 using Mono.Data.Sqlite;
 
 namespace Microsoft.Data.SqlClient
@@ -36,7 +38,7 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
+        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -48,6 +50,7 @@ namespace Microsoft.Data.SqlClient
         public override object GetValue(int ordinal)
         {
             object v = _r.GetValue(ordinal);
+            if (v is long b && IsBit(ordinal)) return b != 0;
             return v is long l && l >= int.MinValue && l <= int.MaxValue && Narrow(ordinal) ? (object)(int)l : v;
         }
         public override int GetValues(object[] values)
@@ -61,6 +64,18 @@ namespace Microsoft.Data.SqlClient
         // integers for its INTEGER (identity) columns and for expressions: those read as Int32 here, a declared BIGINT stays Int64.
         private bool Narrow(int ordinal) =>
             _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
+        // SQL Server reads CAST(... AS bit) [AS] name as bit (Boolean); SQLite gives an integer: such columns read as Boolean here.
+        private HashSet<string> _bits;
+        private bool IsBit(int ordinal)
+        {
+            if (_bits == null)
+            {
+                _bits = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bCAST\s*\((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!))\s+AS\s+bit\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                    _bits.Add(m.Groups[1].Value);
+            }
+            return _bits.Count > 0 && _r.GetFieldType(ordinal) == typeof(long) && _bits.Contains(_r.GetName(ordinal));
+        }
         public override bool IsDBNull(int ordinal) => _r.IsDBNull(ordinal);
         public override DataTable GetSchemaTable() => _r.GetSchemaTable();
 

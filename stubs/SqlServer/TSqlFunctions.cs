@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -148,6 +148,18 @@ namespace Microsoft.Data.SqlClient
                     case "second": case "ss": case "s": return (long)d.Second;
                     default: return (long)d.Day;
                 }
+            }
+        }
+
+        /// <summary>DATALENGTH(value): its size in bytes (binary as it is, text as NVARCHAR: two bytes a character).</summary>
+        [SqliteFunction(Name = "DATALENGTH", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class DataLength : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                if (args[0] == null || args[0] is DBNull) return DBNull.Value;
+                if (args[0] is byte[] b) return (long)b.Length;
+                return (long)Text(args[0]).Length * 2;
             }
         }
 

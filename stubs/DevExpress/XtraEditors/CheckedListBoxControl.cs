@@ -49,6 +49,11 @@ namespace DevExpress.XtraEditors
             public int Add(object item, CheckState check, bool enabled) { return Add(item, check); }
             /// <summary>Adds a CheckedListBoxItem of the value and its text, checked or not.</summary>
             public int Add(object value, string description, CheckState check, bool enabled) { return Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, description, check), check); }
+            /// <summary>The CheckedListBoxItem of this value (null if none).</summary>
+            public DevExpress.XtraEditors.Controls.CheckedListBoxItem this[string value]
+            {
+                get { foreach (var i in this) if (i is DevExpress.XtraEditors.Controls.CheckedListBoxItem c && Equals(c.Value, value)) return c; return null; }
+            }
         }
         public int CheckedItemsCount { get { return CheckedItems.Count; } }
     }

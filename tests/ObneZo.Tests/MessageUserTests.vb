@@ -1,0 +1,133 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' 028's messenger (F_MessageNG over C_MessageNG) and its users and rights (F_BenutzerN), on a fresh stand-in database
+''' (made from db/) in a temp folder.
+''' </summary>
+Public Class MessageUserTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _userBefore As Integer = LanviVo.C_SharedData.ID_User
+
+    Public Sub New()
+        MyBase.New("obnezo-msg-")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.ID_User = _userBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Member(o As Object, name As String) As Object
+        Const flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim p = o.GetType().GetProperty(name, flags)
+        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, flags).GetValue(o))
+    End Function
+
+    ''' <summary>Runs act on the first shown form of type T (its fields by name), then closes it; open shows it as the program does.</summary>
+    Private Shared Sub OnForm(Of T As Form)(open As Action, act As Action(Of T, Func(Of String, Object)))
+        Dim failure As Exception = Nothing, done As Boolean = False
+        Dim timer As New Timer() With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If done OrElse f Is Nothing OrElse Not f.Visible Then Return
+                                   done = True
+                                   f.BeginInvoke(New Action(Sub()
+                                                                Try
+                                                                    act(f, Function(n) Member(f, n))
+                                                                Catch ex As Exception
+                                                                    failure = ex
+                                                                End Try
+                                                                f.Close()
+                                                            End Sub))
+                               End Sub
+        timer.Start()
+        Try
+            open()
+        Finally
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(done)
+    End Sub
+
+    ''' <summary>The message button of the main window: F_MessageNG when the messenger option is on.</summary>
+    Private Shared Sub OpenMessenger()
+        Assert.True(Global.ObneZo.C_MessageNG.IsNG)
+        Using F1 = New Global.ObneZo.F_MessageNG
+            F1.Run(Nothing)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Chat_MessageSent_IsUnreadInTheOtherUsersChat_AndReadThere()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_MESSANGER', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' User 1 picks the colleague (no chat yet) and sends.
+        OnForm(Of Global.ObneZo.F_MessageNG)(AddressOf OpenMessenger,
+            Sub(f, m)
+                Dim chats = DirectCast(m("lbChats"), ListBox)
+                chats.SelectedIndex = chats.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString.StartsWith("FOE"))
+                DirectCast(m("tbText"), TextBox).Text = "Polter 12 ist abgefahren"
+                DirectCast(m("btnSend"), Button).PerformClick()
+                Assert.Contains("Polter 12 ist abgefahren", DirectCast(m("tbMessages"), TextBox).Text)
+            End Sub)
+
+        ' The colleague's chat with user 1 shows it unread; shown, it is read.
+        LanviVo.C_SharedData.ID_User = idUser2
+        Dim listed As String = "", shown As String = ""
+        OnForm(Of Global.ObneZo.F_MessageNG)(AddressOf OpenMessenger,
+            Sub(f, m)
+                listed = DirectCast(m("lbChats"), ListBox).Items(0).ToString
+                shown = DirectCast(m("tbMessages"), TextBox).Text
+            End Sub)
+        Assert.EndsWith("(1)", listed)
+        Assert.Contains("Polter 12 ist abgefahren", shown)
+        Dim row = DorlaVex.C_Data.Table("SELECT ID_USERS, DATUM_READ FROM MESSAGE_USERS").Rows.Cast(Of System.Data.DataRow)().Single()
+        Assert.Equal(idUser2, CInt(row("ID_USERS")))
+        Assert.False(IsDBNull(row("DATUM_READ")))
+    End Sub
+
+    <Fact>
+    Public Sub User_CreatedWithAWriteRight_AndADuplicateShortNameRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'FE-GL-06', N'Kurzbezeichnung ist schon vergeben', N'Short name exists')")
+        Dim main As DevExpress.XtraBars.Ribbon.RibbonForm = Nothing
+        Dim id As Integer = 0
+        ' The navigation's user node, Neu: the new user FOE may write addresses.
+        OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "PERSRECHTE", id),
+            Sub(f, m)
+                m("uctKurz").Value = "FOE"
+                m("uchACL").ValueID = "1"
+                Dim node = FindNode(DirectCast(m("tlModule"), DevExpress.XtraTreeList.TreeList).Nodes, "ADR")
+                node("W") = True
+                DirectCast(m("bbiSpeichern"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+            End Sub)
+        Dim right = DorlaVex.C_Data.Table("SELECT T.LESEN, T.SCHREIBEN FROM USERS_TREEVIEW T INNER JOIN USERS U ON U.ID = T.ID_USERS WHERE U.KURZ = N'FOE' AND T.TREEVIEW = N'ADR'").Rows.Cast(Of System.Data.DataRow)().Single()
+        Assert.True(CBool(right("SCHREIBEN")))
+
+        ' Another new user under the same short name is refused with its message.
+        OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "PERSRECHTE", id),
+            Sub(f, m)
+                m("uctKurz").Value = "FOE"
+                m("uchACL").ValueID = "1"
+                DirectCast(m("bbiSpeichern"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                DirectCast(m("bbiAbbrechen"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+            End Sub)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0)))
+        Assert.Contains("Kurzbezeichnung ist schon vergeben", IO.File.ReadAllText(IO.Path.Combine(_dir, "messages.log")))
+    End Sub
+
+    Private Shared Function FindNode(nodes As DevExpress.XtraTreeList.Nodes.TreeListNodes, tag As String) As DevExpress.XtraTreeList.Nodes.TreeListNode
+        For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In nodes
+            If CStr(n.Tag) = tag Then Return n
+            Dim c = FindNode(n.Nodes, tag)
+            If c IsNot Nothing Then Return c
+        Next
+        Return Nothing
+    End Function
+
+End Class
