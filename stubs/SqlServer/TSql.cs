@@ -87,6 +87,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, "\\)\\s*(SELECT\\s+IDENT_CURRENT\\b)", "); $1", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
+            // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table; SQLite takes the bare column.
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);

@@ -14,9 +14,14 @@ Public Class MessageUserTests
         MyBase.New("obnezo-msg-")
         LanviVo.C_SharedData.ID_User = 1
         LanviVo.C_SharedData.ID_ACL = 1
+        ' As the login sets them on an installation with a master password (the users form keeps passwords so).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
     End Sub
 
     Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.DPAPIEnabled = False
+        LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
         LanviVo.C_SharedData.ID_User = _userBefore
         MyBase.Dispose()
     End Sub
@@ -42,6 +47,7 @@ Public Class MessageUserTests
                                                                     failure = ex
                                                                 End Try
                                                                 f.Close()
+                                                                If f.Visible Then f.Dispose() ' a form that refuses to close (still editing)
                                                             End Sub))
                                End Sub
         timer.Start()
@@ -97,23 +103,44 @@ Public Class MessageUserTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'FE-GL-06', N'Kurzbezeichnung ist schon vergeben', N'Short name exists')")
         Dim main As DevExpress.XtraBars.Ribbon.RibbonForm = Nothing
         Dim id As Integer = 0
-        ' The navigation's user node, Neu: the new user FOE may write addresses.
+        ' The new user has no password yet: the save asks for one.
+        Dim password As New Timer() With {.Interval = 200}
+        AddHandler password.Tick, Sub()
+                                      Dim p = Application.OpenForms.OfType(Of Global.ObneZo.F_LoginPassword)().FirstOrDefault()
+                                      If p Is Nothing OrElse Not p.Visible Then Return
+                                      password.Stop()
+                                      Member(p, "txtNewPassword").Value = "Fi$chte-Polter-2026"
+                                      Member(p, "txtNew2Password").Value = "Fi$chte-Polter-2026"
+                                      p.BeginInvoke(New Action(AddressOf DirectCast(Member(p, "bOK"), Button).PerformClick))
+                                  End Sub
+        password.Start()
+        ' The navigation's user node, Neu: the new user FOE (language, the own mail account) may write addresses.
+        Dim fill = Sub(m As Func(Of String, Object))
+                       m("uctKurz").Value = "FOE"
+                       m("uchACL").ValueID = "1"
+                       m("uchLanguage").ValueID = "DE"
+                       m("uchLanguage").Value = "DE"
+                       m("uchCultureName").ValueID = "de-DE"
+                       m("uchCultureName").Value = "de-DE"
+                       Dim mail = m("ucMailUser")
+                       Member(mail, "uctMailMailFrom").Value = "foe@forst.example"
+                       Member(mail, "uctMailUsername").Value = "foe"
+                       Member(mail, "uctMailPassword").Value = "Mail-2026"
+                   End Sub
         OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "PERSRECHTE", id),
             Sub(f, m)
-                m("uctKurz").Value = "FOE"
-                m("uchACL").ValueID = "1"
-                Dim node = FindNode(DirectCast(m("tlModule"), DevExpress.XtraTreeList.TreeList).Nodes, "ADR")
-                node("W") = True
+                fill(m)
+                FindNode(DirectCast(m("tlModule"), DevExpress.XtraTreeList.TreeList).Nodes, "ADR")("W") = True
                 DirectCast(m("bbiSpeichern"), DevExpress.XtraBars.BarButtonItem).PerformClick()
             End Sub)
-        Dim right = DorlaVex.C_Data.Table("SELECT T.LESEN, T.SCHREIBEN FROM USERS_TREEVIEW T INNER JOIN USERS U ON U.ID = T.ID_USERS WHERE U.KURZ = N'FOE' AND T.TREEVIEW = N'ADR'").Rows.Cast(Of System.Data.DataRow)().Single()
+        password.Dispose()
+        Dim right = DorlaVex.C_Data.Table("SELECT T.SCHREIBEN FROM USERS_TREEVIEW T INNER JOIN USERS U ON U.ID = T.ID_USERS WHERE U.KURZ = N'FOE' AND T.TREEVIEW = N'ADR'").Rows.Cast(Of System.Data.DataRow)().Single()
         Assert.True(CBool(right("SCHREIBEN")))
 
         ' Another new user under the same short name is refused with its message.
         OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "PERSRECHTE", id),
             Sub(f, m)
-                m("uctKurz").Value = "FOE"
-                m("uchACL").ValueID = "1"
+                fill(m)
                 DirectCast(m("bbiSpeichern"), DevExpress.XtraBars.BarButtonItem).PerformClick()
                 DirectCast(m("bbiAbbrechen"), DevExpress.XtraBars.BarButtonItem).PerformClick()
             End Sub)

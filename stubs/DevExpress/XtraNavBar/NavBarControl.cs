@@ -32,9 +32,10 @@ namespace DevExpress.XtraNavBar
         }
         public NavPaneOptions OptionsNavPane { get; } = new NavPaneOptions();
         public NavBarViewKind PaintStyleKind { get; set; }
+        /// <summary>The open group; while none was opened, the first group (a bar with groups always has one open).</summary>
         public NavBarGroup ActiveGroup
         {
-            get { return activeGroup; }
+            get { return activeGroup ?? (Groups.Count > 0 ? Groups[0] : null); }
             set
             {
                 bool changed = activeGroup != value;
