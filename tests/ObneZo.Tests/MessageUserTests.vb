@@ -146,6 +146,19 @@ Public Class MessageUserTests
             End Sub)
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0)))
         Assert.Contains("Kurzbezeichnung ist schon vergeben", IO.File.ReadAllText(IO.Path.Combine(_dir, "messages.log")))
+
+        ' The access rights node: the top organisation level may no longer write addresses.
+        Dim host As Form = Nothing
+        OnForm(Of Global.ObneZo.F_ZugriffsRechteN)(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "ZUGRIFFSRECHTE", False),
+            Sub(f, m)
+                Dim tl = DirectCast(m("tlZugriffs"), DevExpress.XtraTreeList.TreeList)
+                tl.FocusedNode = FindNode(tl.Nodes, "ADR")
+                Member(m("uccS0"), "cbValue").Checked = False ' the user's click on the box
+                DirectCast(m("bbiSpeichern"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+            End Sub)
+        Dim acl = DorlaVex.C_Data.Table("SELECT LESEN_0, SCHREIBEN_0 FROM ACL_TREEVIEW WHERE TREEVIEW = N'ADR'").Rows(0)
+        Assert.True(CBool(acl("LESEN_0")))
+        Assert.False(CBool(acl("SCHREIBEN_0")))
     End Sub
 
     Private Shared Function FindNode(nodes As DevExpress.XtraTreeList.Nodes.TreeListNodes, tag As String) As DevExpress.XtraTreeList.Nodes.TreeListNode

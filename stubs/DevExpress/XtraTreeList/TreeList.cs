@@ -145,7 +145,8 @@ namespace DevExpress.XtraTreeList
             owner.List.Add(node);
             (parentNode == null ? base.Nodes : parentNode.View.Nodes).Add(node.View);
             node.UpdateView();
-            if (focusedNode == null) FocusedNode = node;
+            // The first node takes the focus as it is added, before the caller has filled it: no focus events for that.
+            if (focusedNode == null) { focusedNode = node; syncing = true; try { SelectedNode = node.View; } finally { syncing = false; } if (!Selection.Contains(node)) Selection.Set(node); }
             return node;
         }
         /// <summary>Adds a node as AppendNode(nodeData, parentNode) and gives it the tag.</summary>
