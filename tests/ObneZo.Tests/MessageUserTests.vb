@@ -9,6 +9,7 @@ Public Class MessageUserTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _userBefore As Integer = LanviVo.C_SharedData.ID_User
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
 
     Public Sub New()
         MyBase.New("obnezo-msg-")
@@ -17,12 +18,17 @@ Public Class MessageUserTests
         ' As the login sets them on an installation with a master password (the users form keeps passwords so).
         LanviVo.C_SharedData.DPAPIEnabled = True
         LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        ' The program's ini file (the forms keep their positions there), as the start opens it.
+        LanviVo.C_SharedData.IniFilePath = IO.Path.Combine(_dir, "ObneZo_ini.xml")
+        IO.File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
     End Sub
 
     Public Overrides Sub Dispose()
         LanviVo.C_SharedData.DPAPIEnabled = False
         LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
         LanviVo.C_SharedData.ID_User = _userBefore
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
         MyBase.Dispose()
     End Sub
 
