@@ -307,7 +307,7 @@ Public Class TimberCalculator
             ' 0). A numeric code like 5 becomes 05, which the server reads as 5.
             SQL = "SELECT " +
                      "(SELECT CALC_STKL FROM T_HOLZSORTE WHERE ID = " + SqlNumber(pIdT_Holzsorte) + ") AS CALC_STKL," +
-                     "(SELECT COUNT(*) FROM OPTIONEN WHERE PROPERTY_NAME='STKL_BERECHNUNG_RINDENABZUG' AND NUMBER_VALUE=1) AS STKL_BERECHNUNG_RINDENABZUG," +
+                     "(SELECT COUNT(*) FROM OPTIONEN WHERE PROPERTY='STKL_BERECHNUNG_RINDENABZUG' AND NUMBER_VALUE=1) AS STKL_BERECHNUNG_RINDENABZUG," +
                      "(SELECT COUNT(ID) FROM T_RINDENKENNZ WHERE CALCULATION=1 AND ID = 0" + SqlNumber(pIdT_Rindenkennz) + ") AS CALCULATION"
             Dim dt As DataTable = C_Data.Table(SQL)
 

@@ -28,10 +28,10 @@ Public Class HabJobsTests
                                t.Stop()
                                Try
                                    pStep(f)
+                                   f.Close()
                                Catch ex As Exception
                                    failure = ex
                                End Try
-                               f.Close()
                                main.Close()
                            End Sub
         AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
@@ -78,6 +78,80 @@ Public Class HabJobsTests
         Assert.Contains("FE-GL-49", refused)
         Assert.Equal(0, after)
         Assert.Equal("Hieb 7", DorlaVex.C_Data.Table("SELECT NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Single()(0).ToString)
+    End Sub
+
+    ''' <summary>Types pText into a form field of the program and leaves it, as the user does.</summary>
+    Private Shared Sub Type(ByVal pField As Object, ByVal pText As String)
+        Dim te As Control = Field(Of Control)(pField, "teValue")
+        te.Text = pText
+        For Each c As Control In {te, CType(pField, Control)}
+            GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
+        Next
+    End Sub
+
+    ''' <summary>A single-stem grade with spruce and quality B; a cubic metre counts one to one; lots and piles named in an entry are made.</summary>
+    Private Shared Sub MasterRows()
+        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                         "INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, EINZELSTAMM_CALC, ID_T_ME_STANDARD, STANDART) VALUES (N'ES', N'Einzelstamm', N'EINZEL', 1, 1, 1)",
+                         "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                         "INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')",
+                         "INSERT INTO T_HOLZSORTE (KURZ, LANG, CALC_STKL) VALUES (N'L', N'Langholz', 0)",
+                         "INSERT INTO T_GKL (KURZ, LANG) VALUES (N'B', N'Güte B')",
+                         "INSERT INTO TSP_ERFASSART_HS (ID_T_ERFASSUNGSART, ID_T_HOLZSORTE) VALUES (1, 1)",
+                         "INSERT INTO TSP_HS_HA (ID_T_HOLZSORTE, ID_T_HOLZART) VALUES (1, 1)",
+                         "INSERT INTO TSP_HS_GKL (ID_T_HOLZSORTE, ID_T_GKL) VALUES (1, 1)",
+                         "INSERT INTO TSP_UFAKT (ID_T_ME, UFAKT, ORDNUNG) VALUES (1, 1, 1)",
+                         "INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'HAB_LOS_KOPF_AUTO_INS', 1), (N'POLTER_AUTO_INS', 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        LanreTo.C_AppSettings.LoadSettings(False)
+    End Sub
+
+    <Fact>
+    Public Sub TimberList_HeaderLotPileAndEntry_SavedChangedAndDeleted()
+        MasterRows()
+        Dim failure = InHolz(0, Sub(f)
+                                    Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern").PerformClick()
+                                    Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                                    xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                                    Dim hab = xtc.SelectedTabPage.Controls(0)
+                                    Dim hds = Field(Of Object)(hab, "ucHDS")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                                    Type(Field(Of Object)(hds, "uctLosKopf"), "L1")
+                                    Type(Field(Of Object)(hds, "uctPolter"), "P1")
+                                    Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                                    Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                                    Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
+                                    Type(Field(Of Object)(hds, "ucnLaenge"), "20")
+                                    Type(Field(Of Object)(hds, "ucnDm"), "35")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                                    ' Changed: the stem is 10 m long.
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
+                                    Type(Field(Of Object)(hds, "ucnLaenge"), "10")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                                End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim t = DorlaVex.C_Data.Table("SELECT HAB_LOS_KOPF.LOSNR, HAB_LOS_KOPF.ID_HAB_KOPF AS LOS_KOPF, POLTER.NUMMER, POLTER.ID_HAB_KOPF AS POLTER_KOPF, HAB.ID_T_HOLZART, HAB.ID_T_HOLZSORTE, HAB.ID_T_GKL, HAB.LAENGE, HAB.DM, HAB.KUBATUR FROM HAB LEFT JOIN HAB_LOS_KOPF ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF LEFT JOIN POLTER ON POLTER.ID = HAB.ID_POLTER WHERE HAB.ID_HAB_KOPF = 1")
+        Dim r = t.Rows.Cast(Of DataRow).Single()
+        Assert.Equal("L1 1 P1 1", String.Join(" ", r("LOSNR"), r("LOS_KOPF"), r("NUMMER"), r("POLTER_KOPF")))
+        Assert.Equal("1 1 1 10 35", String.Join(" ", r("ID_T_HOLZART"), r("ID_T_HOLZSORTE"), r("ID_T_GKL"), CDec(r("LAENGE")).ToString("0.##"), r("DM")))
+        Assert.Equal(0.962D, Math.Round(CDec(r("KUBATUR")), 3)) ' pi / 4 * 0.35 m * 0.35 m * 10 m
+
+        ' The main window's Löschen on the list; the user confirms.
+        Dim confirm As New Timer With {.Interval = 200}
+        AddHandler confirm.Tick, Sub()
+                                     Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_DeleteExtended)().FirstOrDefault()
+                                     If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                     confirm.Stop()
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbYes").PerformClick()
+                                 End Sub
+        confirm.Start()
+        Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(main, "HAB", "1"))
+        End Using
+        confirm.Dispose()
+        Assert.Equal("0 0 0 0", String.Join(" ", {"HAB_KOPF", "HAB", "HAB_LOS_KOPF", "POLTER"}.Select(Function(n) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & n).Rows(0)(0).ToString)))
     End Sub
 
     Private Function Messages() As String

@@ -12,6 +12,7 @@ namespace DevExpress.XtraBars.Ribbon
         private readonly RibbonBarItems _items;
         public RibbonControl()
         {
+            Pages = new RibbonPageCollection { Owner = this };
             _items = new RibbonBarItems(this);
             Manager = new RibbonBarManager(this);
             Dock = DockStyle.Top;
@@ -53,7 +54,7 @@ namespace DevExpress.XtraBars.Ribbon
         public bool AutoSizeItems { get; set; }
         public bool ShowToolbarCustomizeItem { get; set; } = true;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
-        public RibbonPageCollection Pages { get; } = new RibbonPageCollection();
+        public RibbonPageCollection Pages { get; }
         public RibbonPageCategoryCollection PageCategories { get; } = new RibbonPageCategoryCollection();
         public BarManagerCategoryCollection Categories { get; } = new BarManagerCategoryCollection();
         RibbonPage selectedPage;

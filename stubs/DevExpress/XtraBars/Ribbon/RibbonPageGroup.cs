@@ -19,8 +19,11 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;
-        /// <summary>The ribbon the group is shown in, as set by its form.</summary>
-        public RibbonControl Ribbon { get; set; }
+        /// <summary>The ribbon the group is shown in: as set by its form, else its page's.</summary>
+        public RibbonControl Ribbon { get => ribbon ?? Page?.Ribbon; set => ribbon = value; }
+        RibbonControl ribbon;
+        /// <summary>The page the group was added to.</summary>
+        public RibbonPage Page { get; internal set; }
         /// <summary>Raised when the caption button of the group is clicked.</summary>
         public event RibbonPageGroupEventHandler CaptionButtonClick;
         public void PerformCaptionButtonClick() { CaptionButtonClick?.Invoke(this, new RibbonPageGroupEventArgs(this)); }
