@@ -37,3 +37,15 @@ GO
 -- Which entries a height measurement (F_HAB_Hoehen) belongs to, with their stems and share.
 CREATE TABLE HAB_HOEHEN_HAB (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_HAB_HOEHEN_KOPF INT NULL, ID_HAB INT NULL, STK DECIMAL(18,4) NULL, ANTEIL DECIMAL(18,4) NULL)
 GO
+-- The user's look (F_IZ_Ribb and the delivery assistant read it from wfp_USERS_SEL).
+ALTER TABLE USERS ADD SKIN_NAME NVARCHAR(200) NULL
+GO
+-- The tax rate's long name (the serial change's invoice-data choices list ID, KURZ, LANG).
+ALTER TABLE T_MWST ADD LANG NVARCHAR(255) NULL
+GO
+-- Whether the column chooser (F_ColumnSelect) shows the columns' descriptions to the user.
+ALTER TABLE USERS ADD SPALTEN_BESCHREIBUNG BIT NULL
+GO
+-- The user's own names of a list generator's fields (F_ColumnSelect: the serial change's field chooser), one column per language.
+CREATE TABLE STRINGS_FELDS_CUST (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, GEN_TYP NVARCHAR(50) NULL, ID_FELD INT NULL, LANG_DE NVARCHAR(255) NULL, LANG_FR NVARCHAR(255) NULL, LANG_GB NVARCHAR(255) NULL)
+GO

@@ -126,13 +126,20 @@ namespace Microsoft.Data.SqlClient
         }
 
         /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (T-SQL's update
-        /// through an alias): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ... WHERE c2 AND ... AND (w). Other text stays.</summary>
+        /// through an alias): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ... WHERE c2 AND ... AND (w). UPDATE t SET t.a = ...
+        /// (no FROM): SET a = .... Other text stays.</summary>
         private static string UpdateFrom(string s)
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            if (!m.Success)
+            {
+                // UPDATE t SET t.a = ..., t.b = ... [WHERE w]: the set columns without the table's name.
+                var p = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)((?:\s+WHERE\s+.*)?)$", I | RegexOptions.Singleline);
+                return p.Success ? "UPDATE " + p.Groups[1].Value + " SET " + Regex.Replace(p.Groups[2].Value, @"(^|,)\s*" + p.Groups[1].Value + @"\s*\.\s*(?=\w+\s*=)", "$1 ", I) + p.Groups[3].Value : s;
+            }
+            if (!m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
             if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
             var from = new List<string>();
@@ -179,10 +186,11 @@ namespace Microsoft.Data.SqlClient
         }
 
         /// <summary>STUFF((SELECT [DISTINCT] 'sep' + expr FROM ... FOR XML PATH(''), TYPE).value(...), 1, n, ''): sep + item for
-        /// each item, joined by SQLite's group_concat, less the first n characters.</summary>
+        /// each item, joined by SQLite's group_concat, less the first n characters. 'sep', expr (two unnamed columns) joins alike;
+        /// a GROUP BY of the items (one item a group) is kept in a subquery that group_concat then joins.</summary>
         private static string StuffForXmlPath(string s)
         {
-            var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*\\+\\s*", I);
+            var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*[+,]\\s*", I);
             var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*(\\d+)\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
             Match m;
             int from = 0;
@@ -201,8 +209,8 @@ namespace Microsoft.Data.SqlClient
                 if (end < 0 || !t.Success) { from = m.Index + m.Length; continue; }
                 string expr = s.Substring(m.Index + m.Length, fromAt - m.Index - m.Length).Trim(), rest = s.Substring(fromAt, end - fromAt).TrimEnd();
                 string sep = m.Groups[2].Value, from1 = (int.Parse(t.Groups[3].Value) + 1).ToString();
-                string repl = m.Groups[1].Success
-                    ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT DISTINCT " + expr + " AS tsql_v " + rest + "))"
+                string repl = m.Groups[1].Success || Regex.IsMatch(rest, @"\bGROUP\s+BY\b", I)
+                    ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT " + m.Groups[1].Value + expr + " AS tsql_v " + rest + "))"
                     : "(SELECT substr(group_concat(" + sep + " || (" + expr + "), ''), " + from1 + ") " + rest + ")";
                 s = s.Substring(0, m.Index) + repl + s.Substring(end + t.Length);
                 from = m.Index + repl.Length;

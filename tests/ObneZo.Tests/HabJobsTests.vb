@@ -15,6 +15,9 @@ Public Class HabJobsTests
         WfpLocCore.C_Loc.SetLanguage("DE")
         LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
         LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml") ' the user's settings file, as the start opens it
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
     End Sub
 
     ''' <summary>The main window's Neu (pId 0) or Bearbeiten on the timber node; pStep runs on F_Holz once it is shown.</summary>
@@ -82,7 +85,7 @@ Public Class HabJobsTests
 
     ''' <summary>Types pText into a form field of the program and leaves it, as the user does.</summary>
     Private Shared Sub Type(ByVal pField As Object, ByVal pText As String)
-        Dim te As Control = Field(Of Control)(pField, "teValue")
+        Dim te As Control = CType(pField, Control).Controls.Find("teValue", True).Concat(CType(pField, Control).Controls.Find("txtValue", True)).First()
         te.Text = pText
         For Each c As Control In {te, CType(pField, Control)}
             GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
@@ -152,6 +155,52 @@ Public Class HabJobsTests
         End Using
         confirm.Dispose()
         Assert.Equal("0 0 0 0", String.Join(" ", {"HAB_KOPF", "HAB", "HAB_LOS_KOPF", "POLTER"}.Select(Function(n) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & n).Rows(0)(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_OfTheSelectedLists_SetsTheLengthOfEveryEntry()
+        MasterRows()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1), (N'Hieb 3', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2), (3)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, LAENGE, DM) VALUES (1, N'1', 1, 20, 35), (1, N'2', 1, 18, 30), (2, N'1', 1, 10, 30), (3, N'1', 1, 8, 25)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The main window's serial change of the selected lists 1 and 2: the user goes on with their entries, picks the
+        ' length as the field to change, enters 12 m and changes.
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible).ToList()
+                                       Select Case x.Name
+                                           Case "F_IZ_Ribb"
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiWeiter").PerformClick()
+                                           Case "F_ColumnSelect"
+                                               Dim uc = Field(Of Object)(x, "UcColumnSelect1")
+                                               Dim tl As DevExpress.XtraTreeList.TreeList = uc.tlFields
+                                               tl.Selection.Set(tl.FindNodes(Function(nd) CStr(nd.Tag) = "GENCOL64").Single()) ' HAB.LAENGE
+                                               Field(Of Button)(uc, "bAppendSelected").PerformClick()
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiSpeichern").PerformClick()
+                                           Case "F_HAB_Anderung"
+                                               Type(Field(Of Object)(x, "ucnLaenge"), "12")
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiAnderungClose").PerformClick()
+                                       End Select
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Dim changed As Boolean
+        Try
+            changed = Global.ObneZo.c_hab.Anderung("1,2", "Serienänderung")
+        Finally
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(changed)
+        Assert.Equal("12 12 12 8", String.Join(" ", DorlaVex.C_Data.Table("SELECT LAENGE FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
     End Sub
 
     Private Function Messages() As String
