@@ -9,6 +9,8 @@ Imports Xunit
 Public Class HabJobsTests
     Inherits FreshDatabaseTest
 
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
     Public Sub New()
         MyBase.New("obnezo-habjobs-")
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
@@ -20,8 +22,13 @@ Public Class HabJobsTests
         CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
     End Sub
 
-    ''' <summary>The main window's Neu (pId 0) or Bearbeiten on the timber node; pStep runs on F_Holz once it is shown.</summary>
-    Private Function InHolz(ByVal pId As Integer, ByVal pStep As Action(Of Global.ObneZo.F_Holz)) As Exception
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    ''' <summary>The main window's Neu on the timber node; pStep runs on the new list's F_Holz once it is shown.</summary>
+    Private Function InNewHolz(ByVal pStep As Action(Of Global.ObneZo.F_Holz)) As Exception
         Dim failure As Exception = Nothing
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
@@ -41,11 +48,7 @@ Public Class HabJobsTests
             Sub()
                 Try
                     t.Start()
-                    If pId = 0 Then
-                        Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", pId)
-                    Else
-                        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", pId, False)
-                    End If
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0)
                 Catch ex As Exception
                     failure = ex
                     main.Close()
@@ -66,7 +69,7 @@ Public Class HabJobsTests
     <Fact>
     Public Sub NewList_SaveWithoutName_IsRefused_ThenSavedWithIt()
         Dim refused As String = "", after As Integer = -1
-        Dim failure = InHolz(0, Sub(f)
+        Dim failure = InNewHolz(Sub(f)
                                     Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
                                     Dim kopf = tab.Controls.Find("xtpKopf", True).Single().Controls(0)
                                     Dim save = Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern")
@@ -113,7 +116,7 @@ Public Class HabJobsTests
     <Fact>
     Public Sub TimberList_HeaderLotPileAndEntry_SavedChangedAndDeleted()
         MasterRows()
-        Dim failure = InHolz(0, Sub(f)
+        Dim failure = InNewHolz(Sub(f)
                                     Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
                                     Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern").PerformClick()
                                     Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
