@@ -1,0 +1,216 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Timber lists (issue 22): F_Holz opened from the main window's timber node, on a fresh stand-in database.
+''' </summary>
+Public Class HabJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-habjobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml") ' the user's settings file, as the start opens it
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    ''' <summary>The main window's Neu on the timber node; pStep runs on the new list's F_Holz once it is shown.</summary>
+    Private Function InNewHolz(ByVal pStep As Action(Of Global.ObneZo.F_Holz)) As Exception
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Holz)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pStep(f)
+                                   f.Close()
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               main.Close()
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                Try
+                    t.Start()
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0)
+                Catch ex As Exception
+                    failure = ex
+                    main.Close()
+                End Try
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    <Fact>
+    Public Sub NewList_SaveWithoutName_IsRefused_ThenSavedWithIt()
+        Dim refused As String = "", after As Integer = -1
+        Dim failure = InNewHolz(Sub(f)
+                                    Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
+                                    Dim kopf = tab.Controls.Find("xtpKopf", True).Single().Controls(0)
+                                    Dim save = Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern")
+                                    Field(Of Object)(kopf, "uctName").Value = ""
+                                    save.PerformClick()
+                                    refused = Messages()
+                                    after = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB_KOPF").Rows(0)(0))
+                                    Field(Of Object)(kopf, "uctName").Value = "Hieb 7"
+                                    save.PerformClick()
+                                End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Equal(0, after)
+        Assert.Equal("Hieb 7", DorlaVex.C_Data.Table("SELECT NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Single()(0).ToString)
+    End Sub
+
+    ''' <summary>Types pText into a form field of the program and leaves it, as the user does.</summary>
+    Private Shared Sub Type(ByVal pField As Object, ByVal pText As String)
+        Dim te As Control = CType(pField, Control).Controls.Find("teValue", True).Concat(CType(pField, Control).Controls.Find("txtValue", True)).First()
+        te.Text = pText
+        For Each c As Control In {te, CType(pField, Control)}
+            GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
+        Next
+    End Sub
+
+    ''' <summary>A single-stem grade with spruce and quality B; a cubic metre counts one to one; lots and piles named in an entry are made.</summary>
+    Private Shared Sub MasterRows()
+        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                         "INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, EINZELSTAMM_CALC, ID_T_ME_STANDARD, STANDART) VALUES (N'ES', N'Einzelstamm', N'EINZEL', 1, 1, 1)",
+                         "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                         "INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')",
+                         "INSERT INTO T_HOLZSORTE (KURZ, LANG, CALC_STKL) VALUES (N'L', N'Langholz', 0)",
+                         "INSERT INTO T_GKL (KURZ, LANG) VALUES (N'B', N'Güte B')",
+                         "INSERT INTO TSP_ERFASSART_HS (ID_T_ERFASSUNGSART, ID_T_HOLZSORTE) VALUES (1, 1)",
+                         "INSERT INTO TSP_HS_HA (ID_T_HOLZSORTE, ID_T_HOLZART) VALUES (1, 1)",
+                         "INSERT INTO TSP_HS_GKL (ID_T_HOLZSORTE, ID_T_GKL) VALUES (1, 1)",
+                         "INSERT INTO TSP_UFAKT (ID_T_ME, UFAKT, ORDNUNG) VALUES (1, 1, 1)",
+                         "INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'HAB_LOS_KOPF_AUTO_INS', 1), (N'POLTER_AUTO_INS', 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        LanreTo.C_AppSettings.LoadSettings(False)
+    End Sub
+
+    <Fact>
+    Public Sub TimberList_HeaderLotPileAndEntry_SavedChangedAndDeleted()
+        MasterRows()
+        Dim failure = InNewHolz(Sub(f)
+                                    Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern").PerformClick()
+                                    Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                                    xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                                    Dim hab = xtc.SelectedTabPage.Controls(0)
+                                    Dim hds = Field(Of Object)(hab, "ucHDS")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                                    Type(Field(Of Object)(hds, "uctLosKopf"), "L1")
+                                    Type(Field(Of Object)(hds, "uctPolter"), "P1")
+                                    Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                                    Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                                    Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
+                                    Type(Field(Of Object)(hds, "ucnLaenge"), "20")
+                                    Type(Field(Of Object)(hds, "ucnDm"), "35")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                                    ' Changed: the stem is 10 m long.
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
+                                    Type(Field(Of Object)(hds, "ucnLaenge"), "10")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                                End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim t = DorlaVex.C_Data.Table("SELECT HAB_LOS_KOPF.LOSNR, HAB_LOS_KOPF.ID_HAB_KOPF AS LOS_KOPF, POLTER.NUMMER, POLTER.ID_HAB_KOPF AS POLTER_KOPF, HAB.ID_T_HOLZART, HAB.ID_T_HOLZSORTE, HAB.ID_T_GKL, HAB.LAENGE, HAB.DM, HAB.KUBATUR FROM HAB LEFT JOIN HAB_LOS_KOPF ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF LEFT JOIN POLTER ON POLTER.ID = HAB.ID_POLTER WHERE HAB.ID_HAB_KOPF = 1")
+        Dim r = t.Rows.Cast(Of DataRow).Single()
+        Assert.Equal("L1 1 P1 1", String.Join(" ", r("LOSNR"), r("LOS_KOPF"), r("NUMMER"), r("POLTER_KOPF")))
+        Assert.Equal("1 1 1 10 35", String.Join(" ", r("ID_T_HOLZART"), r("ID_T_HOLZSORTE"), r("ID_T_GKL"), CDec(r("LAENGE")).ToString("0.##"), r("DM")))
+        Assert.Equal(0.962D, Math.Round(CDec(r("KUBATUR")), 3)) ' pi / 4 * 0.35 m * 0.35 m * 10 m
+
+        ' The main window's Löschen on the list; the user confirms.
+        Dim confirm As New Timer With {.Interval = 200}
+        AddHandler confirm.Tick, Sub()
+                                     Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_DeleteExtended)().FirstOrDefault()
+                                     If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                     confirm.Stop()
+                                     Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbYes").PerformClick()
+                                 End Sub
+        confirm.Start()
+        Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(main, "HAB", "1"))
+        End Using
+        confirm.Dispose()
+        Assert.Equal("0 0 0 0", String.Join(" ", {"HAB_KOPF", "HAB", "HAB_LOS_KOPF", "POLTER"}.Select(Function(n) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & n).Rows(0)(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_OfTheSelectedLists_SetsTheLengthOfEveryEntry()
+        MasterRows()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1), (N'Hieb 3', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2), (3)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, LAENGE, DM) VALUES (1, N'1', 1, 20, 35), (1, N'2', 1, 18, 30), (2, N'1', 1, 10, 30), (3, N'1', 1, 8, 25)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The main window's serial change of the selected lists 1 and 2: the user goes on with their entries, picks the
+        ' length as the field to change, enters 12 m and changes.
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible).ToList()
+                                       Select Case x.Name
+                                           Case "F_IZ_Ribb"
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiWeiter").PerformClick()
+                                           Case "F_ColumnSelect"
+                                               Dim uc = Field(Of Object)(x, "UcColumnSelect1")
+                                               Dim tl As DevExpress.XtraTreeList.TreeList = uc.tlFields
+                                               tl.Selection.Set(tl.FindNodes(Function(nd) CStr(nd.Tag) = "GENCOL64").Single()) ' HAB.LAENGE
+                                               Field(Of Button)(uc, "bAppendSelected").PerformClick()
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiSpeichern").PerformClick()
+                                           Case "F_HAB_Anderung"
+                                               Type(Field(Of Object)(x, "ucnLaenge"), "12")
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiAnderungClose").PerformClick()
+                                       End Select
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Dim changed As Boolean
+        Try
+            changed = Global.ObneZo.c_hab.Anderung("1,2", "Serienänderung")
+        Finally
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(changed)
+        Assert.Equal("12 12 12 8", String.Join(" ", DorlaVex.C_Data.Table("SELECT LAENGE FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
+    End Sub
+
+    Private Function Messages() As String
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        If Not File.Exists(log) Then Return ""
+        Dim text As String = File.ReadAllText(log)
+        File.Delete(log)
+        Return text.Trim
+    End Function
+End Class
