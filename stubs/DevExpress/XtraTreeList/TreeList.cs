@@ -145,8 +145,14 @@ namespace DevExpress.XtraTreeList
             owner.List.Add(node);
             (parentNode == null ? base.Nodes : parentNode.View.Nodes).Add(node.View);
             node.UpdateView();
-            // The first node takes the focus as it is added, before the caller has filled it: no focus events for that.
-            if (focusedNode == null) { focusedNode = node; syncing = true; try { SelectedNode = node.View; } finally { syncing = false; } if (!Selection.Contains(node)) Selection.Set(node); }
+            // The first node takes the focus as it is added, before the caller has filled it: no Before/AfterFocusNode for
+            // that, only FocusedNodeChanged (the new focus).
+            if (focusedNode == null)
+            {
+                focusedNode = node; syncing = true; try { SelectedNode = node.View; } finally { syncing = false; }
+                if (!Selection.Contains(node)) Selection.Set(node);
+                FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(null, node));
+            }
             return node;
         }
         /// <summary>Adds a node as AppendNode(nodeData, parentNode) and gives it the tag.</summary>
@@ -206,13 +212,9 @@ namespace DevExpress.XtraTreeList
             {
                 if (value == focusedNode) return;
                 var old = focusedNode;
-                // A tree without a focused node (its first node just added) has no focus to keep there.
-                if (old != null)
-                {
-                    var before = new BeforeFocusNodeEventArgs(old, value);
-                    BeforeFocusNode?.Invoke(this, before);
-                    if (!before.CanFocus) return;
-                }
+                var before = new BeforeFocusNodeEventArgs(old, value);
+                BeforeFocusNode?.Invoke(this, before);
+                if (!before.CanFocus) return;
                 focusedNode = value;
                 syncing = true;
                 try { SelectedNode = value?.View; }
