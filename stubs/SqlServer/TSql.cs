@@ -94,7 +94,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
-            // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table; SQLite takes the bare column.
+            // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which
+            // UpdateFrom then rewrites); SQLite takes the bare column.
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
@@ -137,20 +138,14 @@ namespace Microsoft.Data.SqlClient
         }
 
         /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (T-SQL's update
-        /// through an alias): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ... WHERE c2 AND ... AND (w). UPDATE t SET t.a = ...
-        /// (no FROM): SET a = .... Other text stays.</summary>
+        /// through an alias; the set columns have lost their "a." already): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ...
+        /// WHERE c2 AND ... AND (w). Other text stays.</summary>
         private static string UpdateFrom(string s)
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            if (!m.Success)
-            {
-                // UPDATE t SET t.a = ..., t.b = ... [WHERE w]: the set columns without the table's name.
-                var p = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)((?:\s+WHERE\s+.*)?)$", I | RegexOptions.Singleline);
-                return p.Success ? "UPDATE " + p.Groups[1].Value + " SET " + Regex.Replace(p.Groups[2].Value, @"(^|,)\s*" + p.Groups[1].Value + @"\s*\.\s*(?=\w+\s*=)", "$1 ", I) + p.Groups[3].Value : s;
-            }
-            if (!m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
             if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
             var from = new List<string>();
@@ -164,7 +159,6 @@ namespace Microsoft.Data.SqlClient
             }
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
             string alias = m.Groups[4].Value;
-            set = Regex.Replace(set, @"(^|,)\s*" + alias + @"\s*\.\s*", "$1 ", I);
             return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
         }
 

@@ -206,11 +206,4 @@ Public Class HabJobsTests
         Assert.Equal("12 12 12 8", String.Join(" ", DorlaVex.C_Data.Table("SELECT LAENGE FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
     End Sub
 
-    Private Function Messages() As String
-        Dim log As String = Path.Combine(_dir, "messages.log")
-        If Not File.Exists(log) Then Return ""
-        Dim text As String = File.ReadAllText(log)
-        File.Delete(log)
-        Return text.Trim
-    End Function
 End Class

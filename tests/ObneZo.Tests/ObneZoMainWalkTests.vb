@@ -69,14 +69,6 @@ Public Class ObneZoMainWalkTests
         Return failures
     End Function
 
-    Private Function Messages() As String
-        Dim log As String = Path.Combine(_dir, "messages.log")
-        If Not File.Exists(log) Then Return ""
-        Dim text As String = File.ReadAllText(log)
-        File.Delete(log)
-        Return text.Trim
-    End Function
-
     ''' <summary>Runs pStep; what it throws or the messages it shows is a failure of pWhat.</summary>
     Private Sub Try_(ByVal pWhat As String, ByVal pStep As Action, ByVal pFailures As List(Of String))
         Messages()

@@ -54,6 +54,15 @@ Public MustInherit Class FreshDatabaseTest
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
     End Sub
 
+    ''' <summary>The messages shown since the last call (the message log, emptied).</summary>
+    Protected Function Messages() As String
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        If Not File.Exists(log) Then Return ""
+        Dim text As String = File.ReadAllText(log)
+        File.Delete(log)
+        Return text.Trim
+    End Function
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
         DorlaVex.C_Data.CloseConnection()
