@@ -7,13 +7,13 @@ Imports Xunit
 ''' The main window on a fresh stand-in database, opened behind the licence check as c_mdiRun.RunF_Main_Ribb opens it
 ''' after the login: user 1 of organisation 1, the modules' seats as C_SharedData.LizenzFill holds them after a valid key.
 ''' </summary>
-Public Class ObneZoMainWalkTests
+Public MustInherit Class MainWindowTest
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
 
-    Public Sub New()
-        MyBase.New("obnezo-walk-")
+    Protected Sub New(ByVal pDirPrefix As String)
+        MyBase.New(pDirPrefix)
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
         SoltaRo.C_LogistikDLL.SetConnectionString = _connStr
         ObtaTro.C_RepSharedData.SetConnectionString = _connStr
@@ -53,7 +53,7 @@ Public Class ObneZoMainWalkTests
     End Sub
 
     ''' <summary>Opens the main window and runs pWalk on it once it is shown; what fails is returned, one line each.</summary>
-    Private Function InMainWindow(ByVal pWalk As Func(Of Global.ObneZo.F_Main_Ribb, List(Of String))) As List(Of String)
+    Protected Function InMainWindow(ByVal pWalk As Func(Of Global.ObneZo.F_Main_Ribb, List(Of String))) As List(Of String)
         Dim failures As New List(Of String)
         Dim f As New Global.ObneZo.F_Main_Ribb()
         AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
@@ -68,6 +68,16 @@ Public Class ObneZoMainWalkTests
         Application.Run(f)
         Return failures
     End Function
+
+End Class
+
+''' <summary>Every node of the main window, walked.</summary>
+Public Class ObneZoMainWalkTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-walk-")
+    End Sub
 
     ''' <summary>Runs pStep; what it throws or the messages it shows is a failure of pWhat.</summary>
     Private Sub Try_(ByVal pWhat As String, ByVal pStep As Action, ByVal pFailures As List(Of String))

@@ -1,0 +1,172 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' An SMTP server on this machine (loopback) that takes every mail and records, per mail, the recipients and the message.
+''' </summary>
+Public Class SmtpReceiver
+    Implements IDisposable
+
+    Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 0)
+    Public ReadOnly Mails As New Concurrent.ConcurrentQueue(Of KeyValuePair(Of String, String))
+
+    Public Sub New()
+        _listener.Start()
+        Threading.Tasks.Task.Run(AddressOf Serve)
+    End Sub
+
+    Public ReadOnly Property Port As Integer
+        Get
+            Return CType(_listener.LocalEndpoint, IPEndPoint).Port
+        End Get
+    End Property
+
+    Private Sub Serve()
+        Do
+            Dim client As TcpClient
+            Try
+                client = _listener.AcceptTcpClient()
+            Catch
+                Exit Sub
+            End Try
+            Using tcp As TcpClient = client, stream As NetworkStream = client.GetStream()
+                Dim reader As New StreamReader(stream, Text.Encoding.ASCII)
+                Dim writer As New StreamWriter(stream, Text.Encoding.ASCII) With {.AutoFlush = True, .NewLine = vbCrLf}
+                writer.WriteLine("220 localhost ESMTP")
+                Dim rcpt As New List(Of String), data As Text.StringBuilder = Nothing
+                Do
+                    Dim line As String = reader.ReadLine()
+                    If line Is Nothing Then Exit Do
+                    If data IsNot Nothing Then
+                        If line <> "." Then data.AppendLine(line) : Continue Do
+                        Mails.Enqueue(New KeyValuePair(Of String, String)(String.Join(";", rcpt), data.ToString))
+                        data = Nothing : rcpt = New List(Of String)
+                        writer.WriteLine("250 OK")
+                    ElseIf line.StartsWith("EHLO", StringComparison.OrdinalIgnoreCase) Then
+                        writer.WriteLine("250-localhost") : writer.WriteLine("250 AUTH PLAIN")
+                    ElseIf line.StartsWith("AUTH", StringComparison.OrdinalIgnoreCase) Then
+                        If line.Trim.Split(" "c).Length < 3 Then writer.WriteLine("334 ") : reader.ReadLine()
+                        writer.WriteLine("235 OK")
+                    ElseIf line.StartsWith("RCPT TO:", StringComparison.OrdinalIgnoreCase) Then
+                        rcpt.Add(line.Substring(8).Trim("<"c, ">"c, " "c)) : writer.WriteLine("250 OK")
+                    ElseIf line.StartsWith("DATA", StringComparison.OrdinalIgnoreCase) Then
+                        data = New Text.StringBuilder : writer.WriteLine("354 go on")
+                    ElseIf line.StartsWith("QUIT", StringComparison.OrdinalIgnoreCase) Then
+                        writer.WriteLine("221 Bye") : Exit Do
+                    Else
+                        writer.WriteLine("250 OK")
+                    End If
+                Loop
+            End Using
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _listener.Stop()
+    End Sub
+
+End Class
+
+''' <summary>
+''' The jobs that talk to a server, each opened from the main window as it joins them, against servers on this machine
+''' that the program finds through its own settings.
+''' </summary>
+Public Class NetJobsTests
+    Inherits MainWindowTest
+
+    Private ReadOnly _smtp As New SmtpReceiver
+
+    Public Sub New()
+        MyBase.New("obnezo-net-")
+    End Sub
+
+    Public Overrides Sub Dispose()
+        _smtp.Dispose()
+        MyBase.Dispose()
+    End Sub
+
+    ''' <summary>The mail account of pProperty (USER, VERSANDMODUL, ...) points at the local SMTP receiver, loaded as the start loads it.</summary>
+    Private Sub MailAccount(ByVal pProperty As String)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_EMAIL (PROPERTY_NAME, HOST, PORT, MAIL_FROM, USERNAME, USE_OUTLOOK) VALUES (@P, N'127.0.0.1', @PORT, N'buero@forst.example', N'buero@forst.example', 0)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("P", 40, pProperty), DorlaVex.C_Data.ParBindNVarCh("PORT", 10, _smtp.Port.ToString)})
+        LanreTo.C_AppSettings.LoadSettings(False)
+    End Sub
+
+    Private Shared Function Member(ByVal pObj As Object, ByVal pName As String) As Object
+        Dim t As Type = pObj.GetType
+        Do
+            Dim p = t.GetProperty(pName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return p.GetValue(pObj)
+            Dim f = t.GetField(pName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(pObj)
+            t = t.BaseType
+        Loop
+    End Function
+
+    ''' <summary>Runs pAct once on the first shown form named pName (the dialogs a job opens modally).</summary>
+    Private Shared Function OnForm(ByVal pName As String, ByVal pAct As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim w = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.GetType.Name = pName AndAlso x.Visible)
+                               If w Is Nothing Then Exit Sub
+                               t.Stop()
+                               pAct(w)
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>Focuses the node pTag of the navigation, selects every row of its grid and clicks the ribbon item pItem.</summary>
+    Private Sub ClickInNode(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pTag As String, ByVal pItem As String)
+        Dim nbc = DirectCast(Member(f, "nbc"), DevExpress.XtraNavBar.NavBarControl)
+        For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
+            If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
+            Dim tl = TryCast(g.ControlContainer.Controls(0), DevExpress.XtraTreeList.TreeList)
+            Dim n = tl?.FindNodes(Function(x) pTag.Equals(x.Tag)).FirstOrDefault()
+            If n Is Nothing Then Continue For
+            nbc.ActiveGroup = g
+            tl.FocusedNode = n
+            Application.DoEvents()
+            DirectCast(Member(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+            DirectCast(Member(f, pItem), DevExpress.XtraBars.BarButtonItem).PerformClick()
+            Exit Sub
+        Next
+        Throw New Exception("no node " & pTag)
+    End Sub
+
+    <Fact>
+    Public Sub A5_MailToTheSelectedAddresses_GoesThroughTheSmtpAccountOfTheSettings()
+        MailAccount("USER")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example'), (N'OHNE', N'Ohne', N'Ohne', N''), (N'MAIER', N'Maier', N'Maier', N'maier@holz.example')")
+        Dim failure As Exception = Nothing
+        Dim t = OnForm("F_MailNew", Sub(w)
+                                        Try
+                                            DirectCast(Member(w, "txtSubject"), TextBox).Text = "Holzmarkt 2027"
+                                            DirectCast(Member(w, "bSend"), Button).PerformClick()
+                                        Catch ex As Exception
+                                            failure = ex
+                                            w.Close()
+                                        End Try
+                                    End Sub)
+        Dim failures = InMainWindow(Function(f)
+                                        ClickInNode(f, "ADR_ALL", "bbiEmailErzeugen")
+                                        Return New List(Of String)
+                                    End Function)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        ' The address without a mail address was skipped (asked once, Yes); the others got the one mail.
+        Assert.Contains("SI-AD-06", Messages())
+        Dim mail = Assert.Single(_smtp.Mails)
+        Assert.Equal("huber@wald.example;maier@holz.example", mail.Key)
+        Assert.Contains("Subject: Holzmarkt 2027", mail.Value)
+        Assert.Contains("From: buero@forst.example", mail.Value)
+        ' Each selected address's journal holds the mail.
+        Assert.Equal(3, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR_JOURNAL WHERE BETREFF = N'Holzmarkt 2027'").Rows(0)(0)))
+    End Sub
+
+End Class
