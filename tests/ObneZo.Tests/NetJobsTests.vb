@@ -42,7 +42,7 @@ Public Class SmtpReceiver
                     Dim line As String = reader.ReadLine()
                     If line Is Nothing Then Exit Do
                     If data IsNot Nothing Then
-                        If line <> "." Then data.AppendLine(line) : Continue Do
+                        If line <> "." Then data.AppendLine(If(line.StartsWith(".."), line.Substring(1), line)) : Continue Do
                         Mails.Enqueue(New KeyValuePair(Of String, String)(String.Join(";", rcpt), data.ToString))
                         data = Nothing : rcpt = New List(Of String)
                         writer.WriteLine("250 OK")
@@ -138,27 +138,39 @@ Public Class NetJobsTests
         Throw New Exception("no node " & pTag)
     End Sub
 
+    ''' <summary>The mail dialog (F_MailNew), once shown, gets pSubject (and pTo, unless Nothing) and is sent.</summary>
+    Private Function MailDialog(ByVal pTo As String, ByVal pSubject As String) As Timer
+        Return OnForm("F_MailNew", Sub(w)
+                                       Try
+                                           If pTo IsNot Nothing Then DirectCast(Member(w, "txtTo"), TextBox).Text = pTo
+                                           DirectCast(Member(w, "txtSubject"), TextBox).Text = pSubject
+                                           DirectCast(Member(w, "bSend"), Button).PerformClick()
+                                       Catch ex As Exception
+                                           _failure = ex
+                                           w.Close()
+                                       End Try
+                                   End Sub)
+    End Function
+
+    Private _failure As Exception
+
+    ''' <summary>Opens the main window, clicks pItem in the node pTag on all its rows; what failed is thrown.</summary>
+    Private Sub RunInNode(ByVal pTag As String, ByVal pItem As String)
+        Dim failures = InMainWindow(Function(f)
+                                        ClickInNode(f, pTag, pItem)
+                                        Return New List(Of String)
+                                    End Function)
+        If _failure IsNot Nothing Then Throw New Exception("in the form", _failure)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+    End Sub
+
     <Fact>
     Public Sub A5_MailToTheSelectedAddresses_GoesThroughTheSmtpAccountOfTheSettings()
         MailAccount("USER")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example'), (N'OHNE', N'Ohne', N'Ohne', N''), (N'MAIER', N'Maier', N'Maier', N'maier@holz.example')")
-        Dim failure As Exception = Nothing
-        Dim t = OnForm("F_MailNew", Sub(w)
-                                        Try
-                                            DirectCast(Member(w, "txtSubject"), TextBox).Text = "Holzmarkt 2027"
-                                            DirectCast(Member(w, "bSend"), Button).PerformClick()
-                                        Catch ex As Exception
-                                            failure = ex
-                                            w.Close()
-                                        End Try
-                                    End Sub)
-        Dim failures = InMainWindow(Function(f)
-                                        ClickInNode(f, "ADR_ALL", "bbiEmailErzeugen")
-                                        Return New List(Of String)
-                                    End Function)
-        t.Dispose()
-        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
-        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Using MailDialog(Nothing, "Holzmarkt 2027")
+            RunInNode("ADR_ALL", "bbiEmailErzeugen")
+        End Using
         ' The address without a mail address was skipped (asked once, Yes); the others got the one mail.
         Assert.Contains("SI-AD-06", Messages())
         Dim mail = Assert.Single(_smtp.Mails)
@@ -167,6 +179,32 @@ Public Class NetJobsTests
         Assert.Contains("From: buero@forst.example", mail.Value)
         ' Each selected address's journal holds the mail.
         Assert.Equal(3, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR_JOURNAL WHERE BETREFF = N'Holzmarkt 2027'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub V2_ContractXmlMailed_TheAttachedFileHoldsTheContract()
+        MailAccount("USER")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME) VALUES (N'SAEGE', N'Saegewerk Huber', N'Huber')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS, ID_ADR_KU, BEMERKUNG_EXTERN) VALUES (N'V-7', 1, 1, N'Fichte frei Waldstrasse')")
+        Using MailDialog("saege@holz.example", "Vertrag V-7")
+            RunInNode("HOLZVERTRAGE_KAUF", "bbiVertrageMail")
+        End Using
+        Dim mail = Assert.Single(_smtp.Mails)
+        Assert.Equal("saege@holz.example", mail.Key)
+        Dim msg = MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes(mail.Value)))
+        Dim att = DirectCast(Assert.Single(msg.Attachments), MimeKit.MimePart)
+        Assert.StartsWith("Vertrag_V-7_", att.FileName)
+        Dim xml As New Xml.XmlDocument
+        Using s As New MemoryStream
+            att.Content.DecodeTo(s)
+            s.Position = 0
+            xml.Load(s)
+        End Using
+        Dim kopf = xml.SelectSingleNode("/Daten/Vertrag/VERTRAG_KOPF")
+        Assert.Equal("V-7", kopf.SelectSingleNode("NUMMER").InnerText)
+        Assert.Equal("Saegewerk Huber", kopf.SelectSingleNode("KUNDE").InnerText)
+        Assert.Equal("Fichte frei Waldstrasse", kopf.SelectSingleNode("BEMERKUNG_EXTERN").InnerText)
     End Sub
 
 End Class
