@@ -79,3 +79,16 @@ GO
 -- The alerts of a contract (the contract node's alert list).
 ALTER TABLE ALERT ADD ID_VERTRAG_KOPF INT NULL
 GO
+-- The dispatch module (028 C_VersandMail, F_VersandMail): the documents of a queued mail or print job, each from the
+-- first source that is set (stored bytes, report template, stored text, file in a folder).
+CREATE TABLE MAILVERSAND_DOKUMENTE (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID_MAILVERSAND INT NOT NULL,
+    ID_KOPF INT NULL,
+    DOKUMENT NVARCHAR(260) NULL,
+    DOKUMENT_FILE_BIN VARBINARY(MAX) NULL,
+    DOKUMENT_REPORT_PATH NVARCHAR(500) NULL,
+    DOKUMENT_FILE_TEXT NVARCHAR(MAX) NULL,
+    DOKUMENT_FILE_PATH NVARCHAR(500) NULL
+)
+GO

@@ -186,7 +186,7 @@ Public Class C_VersandMail
                 ' assigned as they are.
                 If CBool(dt.Rows(0)("USE_SYSTEM_SETTINGS")) Then
                     Try
-                        Dim userContext As System.DirectoryServices.AccountManagement.UserPrincipal = System.DirectoryServices.AccountManagement.UserPrincipal.Current
+                        Dim userContext As Object = CurrentPrincipal()
                         stmpConfig.SmtpFrom = userContext.EmailAddress
                         stmpConfig.SmtpUserName = userContext.EmailAddress
                         stmpConfig.SmtpPassword = ""
@@ -203,6 +203,14 @@ Public Class C_VersandMail
             End If
         End If
         Return C_AppSettings.SmtpConfigVersandModuleStandard
+    End Function
+
+    ''' <summary>
+    ''' The current Windows account, in a method of its own: Mono has no System.DirectoryServices.AccountManagement,
+    ''' and a method naming its types fails to compile there before its Try is entered.
+    ''' </summary>
+    Private Shared Function CurrentPrincipal() As Object
+        Return System.DirectoryServices.AccountManagement.UserPrincipal.Current
     End Function
 
     ''' <summary>

@@ -158,6 +158,12 @@ Public Class NetJobsTests
     Private Sub RunInNode(ByVal pTag As String, ByVal pItem As String)
         Dim failures = InMainWindow(Function(f)
                                         ClickInNode(f, pTag, pItem)
+                                        ' Until the windows the job opened (the dispatch window sends in the background) are closed.
+                                        Dim until As Date = Now.AddSeconds(30)
+                                        While Now < until AndAlso Application.OpenForms.OfType(Of Form)().Any(Function(w) w IsNot f AndAlso w.Visible)
+                                            Application.DoEvents()
+                                            Threading.Thread.Sleep(20)
+                                        End While
                                         Return New List(Of String)
                                     End Function)
         If _failure IsNot Nothing Then Throw New Exception("in the form", _failure)
@@ -179,6 +185,55 @@ Public Class NetJobsTests
         Assert.Contains("From: buero@forst.example", mail.Value)
         ' Each selected address's journal holds the mail.
         Assert.Equal(3, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR_JOURNAL WHERE BETREFF = N'Holzmarkt 2027'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>The user may write the node pTag (its rights).</summary>
+    Private Shared Sub WriteRight(ByVal pTag As String)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (@T, 1, 1)", {DorlaVex.C_Data.ParBindNVarCh("T", 100, pTag)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, @T, 1, 1)", {DorlaVex.C_Data.ParBindNVarCh("T", 100, pTag)})
+    End Sub
+
+    <Fact>
+    Public Sub C4_QueuedMails_SentInTheBackgroundThroughTheDispatchAccount()
+        ' The dispatch window checks the logistics account before it starts; the mails go through the dispatch account.
+        MailAccount("LOGISTIK_JALVEVIA")
+        MailAccount("VERSANDMODUL")
+        WriteRight("VERSAND_MAIL_NO")
+        Dim doc As String = Path.Combine(_dir, "Rechnung_R-1.pdf")
+        File.WriteAllText(doc, "%PDF-1.4 Rechnung R-1")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND (MODUL, AN, VON, BETREFF, INHALT_TEXT, IST_EMAIL, IST_BEARBEITUNG, ID_USERS, ID_ACL) VALUES " &
+                                   "(N'F_Rech', N'huber@wald.example', N'buero@forst.example', N'Rechnung R-1', N'Anbei die Rechnung.', 1, 0, 1, 1), " &
+                                   "(N'F_BM', N'maier@holz.example', N'buero@forst.example', N'Bereitstellung B-2', N'Das Holz liegt bereit.', 1, 0, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND_DOKUMENTE (ID_MAILVERSAND, DOKUMENT, DOKUMENT_FILE_PATH) VALUES (1, N'Rechnung_R-1.pdf', @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, _dir)})
+        RunInNode("VERSAND_MAIL_NO", "bbiVersandMailAddBckg")
+        Assert.Contains("IN-EM-01", Messages())
+        Dim mails = _smtp.Mails.ToDictionary(Function(m) m.Key, Function(m) MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes(m.Value))))
+        Assert.Equal({"huber@wald.example", "maier@holz.example"}, mails.Keys.OrderBy(Function(k) k))
+        Assert.Equal("Rechnung R-1", mails("huber@wald.example").Subject)
+        Assert.Equal("Rechnung_R-1.pdf", DirectCast(Assert.Single(mails("huber@wald.example").Attachments), MimeKit.MimePart).FileName)
+        Assert.Empty(mails("maier@holz.example").Attachments)
+        ' Both are logged as sent and free again.
+        Assert.Equal(2, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL AND IST_BEARBEITUNG = 0").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub C4_PrintJobs_ShownForPrinting_AndMarkedPrinted()
+        WriteRight("VERSAND_DRUCK_NO")
+        Dim doc As String = Path.Combine(_dir, "Lieferschein_L-3.pdf")
+        File.WriteAllText(doc, "%PDF-1.4 Lieferschein L-3")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND (MODUL, BETREFF, IST_EMAIL, IST_BEARBEITUNG, ID_USERS, ID_ACL) VALUES (N'F_BM', N'Lieferschein L-3', 0, 0, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND_DOKUMENTE (ID_MAILVERSAND, DOKUMENT, DOKUMENT_FILE_PATH) VALUES (1, N'Lieferschein_L-3.pdf', @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, _dir)})
+        Dim printed As String = Nothing
+        Using OnForm("F_ViewerPdf", Sub(w)
+                                        printed = w.Text
+                                        w.Close()
+                                    End Sub)
+            RunInNode("VERSAND_DRUCK_NO", "bbiVersandMailDruck")
+        End Using
+        ' The jobs' documents, joined into one PDF, were shown for printing; asked, the user marked them printed.
+        Assert.StartsWith("Mailversand_", printed)
+        Assert.Contains("gedruckt markiert", Messages())
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL AND IST_BEARBEITUNG = 0").Rows(0)(0)))
     End Sub
 
     <Fact>
