@@ -88,6 +88,10 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
+            s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
+                Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
+                    ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
@@ -99,7 +103,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
-            s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
+            s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.ST(X|Y)\b", "tsql_geo_coord($1,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STSrid\b", "tsql_geo_srid($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STAs(Text|Binary)\s*\(\s*\)", "tsql_geo_wkt($1)", I);

@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -325,6 +325,39 @@ namespace Microsoft.Data.SqlClient
         private sealed class GetCoordXDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 0, true); }
         [SqliteFunction(Name = "GetCoordinate_Y_DMS", Arguments = 1, FuncType = FunctionType.Scalar)]
         private sealed class GetCoordYDms : SqliteFunction { public override object Invoke(object[] a) => Coord(a[0], 1, true); }
+
+        /// <summary>The database's functions dbo.GetPolygonArea(geo): a polygon's area (its outer ring less its holes), in the
+        /// square units of its coordinates; dbo.GetGeometryDistance(geo): a line's length (of all its parts). Other types give 0.</summary>
+        private static System.Collections.Generic.IEnumerable<double[]> Parts(object geo) =>
+            System.Text.RegularExpressions.Regex.Matches(Wkt(geo) ?? "", @"\(([^()]+)\)").Cast<System.Text.RegularExpressions.Match>().Select(m => WktNumbers(m.Groups[1].Value));
+        [SqliteFunction(Name = "GetPolygonArea", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetPolygonArea : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                if (!(Wkt(a[0]) ?? "").TrimStart().StartsWith("POLYGON", StringComparison.OrdinalIgnoreCase)) return 0d;
+                double area = 0;
+                foreach (var n in Parts(a[0]))
+                {
+                    double r = 0;
+                    for (int i = 0; i + 3 < n.Length; i += 2) r += n[i] * n[i + 3] - n[i + 2] * n[i + 1];
+                    area += area == 0 ? Math.Abs(r) / 2 : -Math.Abs(r) / 2;
+                }
+                return area;
+            }
+        }
+        [SqliteFunction(Name = "GetGeometryDistance", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class GetGeometryDistance : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                if (!(Wkt(a[0]) ?? "").TrimStart().StartsWith("LINESTRING", StringComparison.OrdinalIgnoreCase) && !(Wkt(a[0]) ?? "").TrimStart().StartsWith("MULTILINESTRING", StringComparison.OrdinalIgnoreCase)) return 0d;
+                double len = 0;
+                foreach (var n in Parts(a[0]))
+                    for (int i = 0; i + 3 < n.Length; i += 2) len += Math.Sqrt(Math.Pow(n[i + 2] - n[i], 2) + Math.Pow(n[i + 3] - n[i + 1], 2));
+                return len;
+            }
+        }
 
         /// <summary>The database's function dbo.f_wfp_GetFileName(path): the file name after the path's last \ or /.</summary>
         [SqliteFunction(Name = "f_wfp_GetFileName", Arguments = 1, FuncType = FunctionType.Scalar)]

@@ -1,0 +1,112 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25, planning and operations: work orders, schedules, stores, protocols, plans and time recording, opened as the
+''' main window opens them, on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class PlanJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("plan-jobs-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim failure As Exception = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                   timer.Stop()
+                                   Try
+                                       pSteps(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   f.Close()
+                                   If f.Visible Then f.Dispose()
+                                   Application.ExitThread()
+                               End Sub
+        timer.Start()
+        Try
+            pOpen()
+        Catch ex As Exception
+            timer.Dispose()
+            Throw New Exception("opening; messages: " & Messages(), ex)
+        End Try
+        If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
+        timer.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>The work orders node's Neu (c_mdiRun.RunF_Auftrage with id 0), the number from the AUFTRAG number range.</summary>
+    Private Sub InNewOrder(pManual As Integer, pSteps As Action(Of Global.ObneZo.F_Auftrag))
+        Sql("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'AUFTRAG', N'A-XXX', " & pManual & ", 1)")
+        InForm(Of Global.ObneZo.F_Auftrag)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "AUFTRAGE", 0), pSteps)
+    End Sub
+
+    <Fact>
+    Public Sub F_Auftrag_New_Saved_ThenChanged()
+        InNewOrder(0, Sub(f)
+                          Assert.Equal("A-001", M(f, "uctAufragsNummer").Value)
+                          M(f, "uctAuftragsname").Value = "Durchforstung Nord"
+                          Click(f, "bbiSpeichern")
+                          Click(f, "bbiBearbeiten")
+                          M(f, "uctAuftragsname").Value = "Durchforstung Sued"
+                          M(f, "uctAuftragSort").Value = "Abt. 12"
+                          Click(f, "bbiSpeichern")
+                      End Sub)
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, NAME, AUFTRAGSORT, ID_USERS FROM AUFTRAG_KOPF")
+        Assert.True(1 = k.Rows.Count, Messages())
+        Assert.Equal("A-001|Durchforstung Sued|Abt. 12|1", String.Join("|", k.Rows(0).ItemArray))
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT LAST_NUMMER FROM EINST_NR_NUM").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub F_Auftrag_NumberOfAnotherOrder_IsRefused()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'alt')")
+        InNewOrder(1, Sub(f)
+                          M(f, "uctAufragsNummer").Value = "A-7"
+                          M(f, "uctAuftragsname").Value = "neu"
+                          Click(f, "bbiSpeichern")
+                      End Sub)
+        Assert.Contains("FE-GL-02", Messages())
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM AUFTRAG_KOPF").Rows.Count)
+    End Sub
+
+End Class
