@@ -119,12 +119,7 @@ Partial Public Class C_Main_TreeView
 
             Case "ZEITERFASSUNG"
 
-                tmpFrm = New F_Zeiterfassung
-
-                ' Here the read-only flag comes before SelID, unlike the other Run calls.
-                RetAction = tmpFrm.Run(C_Rights.IsNodeReadOnly("ZEITERFASSUNG"), SelID)
-
-                tmpFrm.Dispose()
+                c_mdiRun.RunF_Zeiterfassung(MainForm, SelID, C_Rights.IsNodeReadOnly("ZEITERFASSUNG"))
 
             Case "MASCHINENBUCH"
 

@@ -58,7 +58,11 @@ Public Class PlanJobsTests
                                    Catch ex As Exception
                                        failure = ex
                                    End Try
-                                   f.Close()
+                                   Try
+                                       f.Close()
+                                   Catch ex As Exception
+                                       If failure Is Nothing Then failure = ex
+                                   End Try
                                    If f.Visible Then f.Dispose()
                                    Application.ExitThread()
                                End Sub
@@ -107,6 +111,47 @@ Public Class PlanJobsTests
                       End Sub)
         Assert.Contains("FE-GL-02", Messages())
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM AUFTRAG_KOPF").Rows.Count)
+    End Sub
+
+    ''' <summary>The time records node's Neu (c_mdiRun.RunF_Zeiterfassung with id 0), a new record begun with its Neu.</summary>
+    Private Sub InNewTimeRecord(pSteps As Action(Of Global.ObneZo.F_Zeiterfassung))
+        InForm(Of Global.ObneZo.F_Zeiterfassung)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "ZEITERFASSUNG", 0),
+                                                 Sub(f)
+                                                     Click(f, "bbiNeu")
+                                                     M(f, "ucnErfassteMenge").Value = "8"
+                                                     pSteps(f)
+                                                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_Zeiterfassung_HoursOfTheOrdersWorker_Saved_ThenChanged()
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ZEITERFASSUNG) VALUES (N'A-1', N'Pflege', 1)",
+            "INSERT INTO AUFTRAG_ADR_ARB (ID_AUFTRAG_KOPF, ID_ADR) VALUES (1, 1)")
+        InNewTimeRecord(Sub(f)
+                            ' The order picked: its one worker is taken.
+                            M(f, "uchAuftrag_Kopf").ValueID = "1"
+                            M(f, "uchAuftrag_Kopf").Value = "A-1"
+                            GetType(Global.ObneZo.F_Zeiterfassung).GetMethod("uchAuftrag_Kopf_ValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                            Assert.Equal("1", M(f, "uchArbeiter").ValueID)
+                            M(f, "ucnKostenSatz").Value = "35"
+                            Click(f, "bbiSpeichern")
+                            Assert.Equal(1, M(f, "gvArbeitsZeit").RowCount)
+                            Click(f, "bbiBearbeiten")
+                            M(f, "ucnErfassteMenge").Value = "6"
+                            Click(f, "bbiSpeichern")
+                            Assert.True(M(f, "bbiBearbeiten").Enabled)
+                        End Sub)
+        Dim z = DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF, ID_ADR_ARB, ERFASSUNGSMENGE, KOSTEN_SATZ, ID_USERS FROM ZEIT_ERFASSUNG")
+        Assert.True(1 = z.Rows.Count, Messages())
+        Assert.Equal("1|1|6|35|1", String.Join("|", z.Rows(0).ItemArray.Select(Function(v) CDec(v).ToString("0.##"))))
+    End Sub
+
+    <Fact>
+    Public Sub F_Zeiterfassung_WithoutOrder_IsRefused()
+        InNewTimeRecord(Sub(f) Click(f, "bbiSpeichern"))
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ZEIT_ERFASSUNG").Rows.Count)
     End Sub
 
 End Class
