@@ -45,8 +45,9 @@ Public Class PlanJobsTests
         Next
     End Sub
 
-    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
-    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+    ''' <summary>Once a form of type T shows (opened by what runs next), pSteps runs on it and it is closed; the function returned
+    ''' gives what failed. pEndLoop: the loop that shows it is the test's own (a form the program shows without waiting).</summary>
+    Private Function WhenShown(Of T As Form)(pSteps As Action(Of T), Optional pEndLoop As Func(Of Boolean) = Nothing) As Func(Of Exception)
         Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -64,17 +65,28 @@ Public Class PlanJobsTests
                                        If failure Is Nothing Then failure = ex
                                    End Try
                                    If f.Visible Then f.Dispose()
-                                   Application.ExitThread()
+                                   If pEndLoop IsNot Nothing AndAlso pEndLoop() Then Application.ExitThread()
                                End Sub
         timer.Start()
+        Return Function()
+                   timer.Dispose()
+                   Return failure
+               End Function
+    End Function
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim returned As Boolean
+        Dim failed = WhenShown(pSteps, Function() returned)
         Try
             pOpen()
         Catch ex As Exception
-            timer.Dispose()
+            failed()
             Throw New Exception("opening; messages: " & Messages(), ex)
         End Try
+        returned = True
         If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
-        timer.Dispose()
+        Dim failure = failed()
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
@@ -152,6 +164,34 @@ Public Class PlanJobsTests
         InNewTimeRecord(Sub(f) Click(f, "bbiSpeichern"))
         Assert.Contains("FE-GL-49", Messages())
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ZEIT_ERFASSUNG").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_Zeit_Komm_Gehen_ClockInAndOut_OfTheWorker_Saved_AndGoingBeforeComing_Refused()
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)")
+        InNewTimeRecord(Sub(f)
+                            M(f, "uchArbeiter").ValueID = "1"
+                            ' The time records' clock in/out of that worker on the booking day.
+                            Dim failed = WhenShown(Of Global.ObneZo.F_Zeit_Komm_Gehen)(
+                                Sub(k)
+                                    For Each times In {({7, 16}), ({9, 8})}
+                                        Click(k, "bbiNeu")
+                                        M(k, "teKommen").EditValue = New Date(2026, 1, 1, times(0), 0, 0)
+                                        M(k, "teGehen").EditValue = New Date(2026, 1, 1, times(1), 30, 0)
+                                        GetType(Global.ObneZo.F_Zeit_Komm_Gehen).GetMethod("teGehen_LostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(k, {Nothing, Nothing})
+                                        Click(k, "bbiSpeichern")
+                                    Next
+                                    Assert.Contains("FE-GL-35", Messages())
+                                    Click(k, "bbiAbbrechen")
+                                End Sub)
+                            Click(f, "bbiKommGehen")
+                            If failed() IsNot Nothing Then Throw failed()
+                            Click(f, "bbiAbbrechen")
+                        End Sub)
+        Dim z = DorlaVex.C_Data.Table("SELECT ID_ADR_ARB, KOMMEN, GEHEN, DATUM_BUCHUNG FROM ZEIT_KOMM_GEHEN")
+        Assert.Equal(1, z.Rows.Count)
+        Assert.Equal(CDate(z.Rows(0)("DATUM_BUCHUNG")).Date.AddHours(7), CDate(z.Rows(0)("KOMMEN")))
+        Assert.Equal(CDate(z.Rows(0)("DATUM_BUCHUNG")).Date.AddHours(16.5), CDate(z.Rows(0)("GEHEN")))
     End Sub
 
 End Class
