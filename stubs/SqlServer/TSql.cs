@@ -128,6 +128,7 @@ namespace Microsoft.Data.SqlClient
                 // The filegroup the table is stored in (ON [PRIMARY]): SQLite has one file.
                 s = Regex.Replace(s, @"\)\s*ON\s+(\[PRIMARY\]|""PRIMARY""|PRIMARY)\s*;?\s*$", ")", I);
             }
+            s = TableVariables(s);
             s = TempTables(s, lits);
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
@@ -175,6 +176,24 @@ namespace Microsoft.Data.SqlClient
             var m = Regex.Match(body, @"^(INSERT\s+INTO\s+[\w""]+\s*(?:\([^()]*\))?\s*)OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)\s+(.*)$", I | RegexOptions.Singleline);
             if (!m.Success) return s;
             return m.Groups[1].Value + m.Groups[3].Value + " RETURNING " + Regex.Replace(m.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
+        }
+
+        /// <summary>Table variables: DECLARE @t TABLE (columns) is a temp table of the connection (tsql_tv_t), made afresh; UPDATE x
+        /// SET ... OUTPUT INSERTED.c INTO @t WHERE w keeps in it the keys of the rows it changes (taken before the update).</summary>
+        private static string TableVariables(string s)
+        {
+            var names = new List<string>();
+            s = Regex.Replace(s, @"\bDECLARE\s+@(\w+)\s+TABLE\s*(\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
+            {
+                names.Add(m.Groups[1].Value);
+                return "DROP TABLE IF EXISTS temp.tsql_tv_" + m.Groups[1].Value + "; CREATE TEMP TABLE tsql_tv_" + m.Groups[1].Value + " " + m.Groups[2].Value + "; ";
+            }, I);
+            if (names.Count == 0) return s;
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
+                "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
+                + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
+            foreach (var n in names) s = Regex.Replace(s, "@" + n + @"\b", "tsql_tv_" + n, I);
+            return s;
         }
 
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>

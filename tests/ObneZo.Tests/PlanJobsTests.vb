@@ -194,4 +194,50 @@ Public Class PlanJobsTests
         Assert.Equal(CDate(z.Rows(0)("DATUM_BUCHUNG")).Date.AddHours(16.5), CDate(z.Rows(0)("GEHEN")))
     End Sub
 
+    <Fact>
+    Public Sub F_Lager_Inventory_CountSaved_BooksTheDifference()
+        Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_INVENTURLAGER, UNZULASSIG) VALUES (N'Inventur', 1, 1, 0)",
+            "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
+            "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (1, 1)",
+            "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')")
+        ' The store's node's Bearbeiten; on its inventory tab a new count of the store's article.
+        InForm(Of Global.ObneZo.F_Lager)(
+            Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "LAGER_GRUPPE1", 1, False),
+            Sub(f)
+                M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
+                Click(f, "bbiNeu")
+                ' The count lists the expected stock (10); 7 are counted.
+                Dim gv = M(f, "gvInventur")
+                Assert.Equal(10D, CDec(gv.GetRowCellValue(0, "MENGE")))
+                gv.SetRowCellValue(0, "MENGE", 7D)
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM LAGERINVENTUR_KOPF WHERE ID_T_LAGER = 1").Rows.Count)
+        Assert.Equal(7D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM LAGERINVENTURBUCHUNG WHERE ID_LAGERINVENTUR_KOPF = 1 AND ID_T_WARENKATALOG = 1").Rows(0)(0)))
+        ' The difference: 3 out of the store into the inventory store; the booking before the count belongs to it now.
+        Dim b = DorlaVex.C_Data.Table("SELECT ID_T_LAGER, ISNULL(MENGE_ZUGANG, -MENGE_ABGANG) FROM LAGERBUCHUNG WHERE IST_INVENTUR = 1 AND ID_LAGERINVENTUR_KOPF = 1 ORDER BY ID_T_LAGER")
+        Assert.Equal("1|-3 2|3", String.Join(" ", b.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & CDec(r(1)).ToString("0"))))
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT ID_LAGERINVENTUR_KOPF FROM LAGERBUCHUNG WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub F_Lager_Inventory_BeforeTheLastCount_IsRefused()
+        Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_INVENTURLAGER, UNZULASSIG) VALUES (N'Inventur', 1, 1, 0)",
+            "INSERT INTO LAGERINVENTUR_KOPF (ID_T_LAGER, DATUM) VALUES (1, '2099-01-01')")
+        InForm(Of Global.ObneZo.F_Lager)(
+            Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "LAGER_GRUPPE1", 1, False),
+            Sub(f)
+                M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
+                Click(f, "bbiNeu")
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-36", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM LAGERINVENTUR_KOPF").Rows.Count)
+    End Sub
+
 End Class
