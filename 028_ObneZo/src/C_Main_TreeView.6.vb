@@ -216,13 +216,7 @@ Partial Public Class C_Main_TreeView
 
                 ElseIf Left(tvSelectedNode, 16) = "HOLZLAGER_GRUPPE" Then
 
-                    tmpFrm = New F_HolzLager
-
-                    ' Mid(…, 17) passes the text after the 16-character "HOLZLAGER_GRUPPE" prefix.
-                    ' It may be empty.
-                    RetAction = tmpFrm.Run(Mid(tvSelectedNode, 17), SelID, False)
-
-                    tmpFrm.dispose()
+                    c_mdiRun.RunF_HolzLager(MainForm, CInt(Mid(tvSelectedNode, 17)), SelID, False)
 
                 End If
 

@@ -240,4 +240,44 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM LAGERINVENTUR_KOPF").Rows.Count)
     End Sub
 
+    ''' <summary>The yard group node's Neu (c_mdiRun.RunF_HolzLager of group 1, id 0); timber kind, assortment and unit given.</summary>
+    Private Sub InNewYardLocation(pSteps As Action(Of Global.ObneZo.F_HolzLager))
+        Sql("INSERT INTO T_HOLZLAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Nord', 0)",
+            "INSERT INTO T_HOLZLAGERGRUPPE (KURZ, ID_T_HOLZLAGERBEREICH, UNZULASSIG) VALUES (N'Polterplatz', 1, 0)",
+            "INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')", "INSERT INTO T_HOLZSORTE (KURZ) VALUES (N'L')", "INSERT INTO T_ME (KURZ) VALUES (N'fm')")
+        InForm(Of Global.ObneZo.F_HolzLager)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "HOLZLAGER_GRUPPE1", 0),
+                                             Sub(f)
+                                                 Click(f, "bbiBearbeiten")
+                                                 For Each h In {"uchHolzart", "uchHolzsorte", "uchMe"}
+                                                     M(f, h).ValueID = "1"
+                                                     M(f, h).Value = "1"
+                                                 Next
+                                                 pSteps(f)
+                                             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_HolzLager_WithoutNumber_IsRefused()
+        InNewYardLocation(Sub(f) Click(f, "bbiSpeichern"))
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM HOLZLAGER").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_HolzLager_New_Saved_ThenChanged()
+        InNewYardLocation(
+            Sub(f)
+                M(f, "uctNummer").Value = "HL-1"
+                Click(f, "bbiSpeichern")
+                Click(f, "bbiBearbeiten")
+                M(f, "ucrBemerkung").Value = "am Weg"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal("", Messages())
+        Dim h = DorlaVex.C_Data.Table("SELECT ID_T_HOLZLAGERGRUPPE, NUMMER, ID_T_HOLZART, BESCHREIBUNG, ID_USERS FROM HOLZLAGER")
+        Assert.True(1 = h.Rows.Count)
+        Assert.Equal("1|HL-1|1|am Weg|1", String.Join("|", h.Rows(0).ItemArray))
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM HOLZLAGER_FREE WHERE ID_HOLZLAGER = 1").Rows.Count)
+    End Sub
+
 End Class
