@@ -280,4 +280,44 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM HOLZLAGER_FREE WHERE ID_HOLZLAGER = 1").Rows.Count)
     End Sub
 
+    ''' <summary>The subsidies node's Neu (c_mdiRun.RunF_Foerder with id 0): owner, term, organisation, category and grantor given.</summary>
+    Private Sub InNewSubsidy(pNummer As String, pSteps As Action(Of Global.ObneZo.F_Foerder))
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'WALD', N'700', N'Waldbesitz', 0)",
+            "INSERT INTO T_FOERDER_KATEGORIE (KURZ, LANG) VALUES (N'ERST', N'Erstaufforstung')")
+        InForm(Of Global.ObneZo.F_Foerder)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "LEIST_FOERDER", 0),
+                                           Sub(f)
+                                               M(f, "uctNummer").Value = pNummer
+                                               For Each h In {"uchADR_WB", "uchACLOrg", "uchKategorie", "uchZuwendungsbesch"}
+                                                   M(f, h).ValueID = "1"
+                                                   M(f, h).Value = "1"
+                                               Next
+                                               M(f, "ucdLaufzeit_von").Value = "01.01.2026"
+                                               M(f, "ucdLaufzeit_bis").Value = "31.12.2027"
+                                               pSteps(f)
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_Foerder_New_Saved_ThenChanged()
+        InNewSubsidy("F-1", Sub(f)
+                                Click(f, "bbiSpeichern")
+                                Click(f, "bbiBearbeiten")
+                                M(f, "ucrBemerkung").Value = "Nordhang"
+                                Click(f, "bbiSpeichern")
+                            End Sub)
+        Assert.Equal("", Messages())
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ADR_WB, ID_T_FOERDER_KATEGORIE, ID_ADR_FOERDER, BEMERKUNG, ID_USERS FROM FOERDER_KOPF")
+        Assert.Equal(1, k.Rows.Count)
+        Assert.Equal("F-1|1|1|1|Nordhang|1", String.Join("|", k.Rows(0).ItemArray))
+        Assert.Equal(New Date(2027, 12, 31), CDate(DorlaVex.C_Data.Table("SELECT LAUFZEIT_BIS FROM FOERDER_KOPF").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub F_Foerder_NumberOfAnotherCase_IsRefused()
+        Sql("INSERT INTO FOERDER_KOPF (NUMMER) VALUES (N'F-1')")
+        InNewSubsidy("F-1", Sub(f) Click(f, "bbiSpeichern"))
+        Assert.Contains("FE-GL-02", Messages())
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM FOERDER_KOPF").Rows.Count)
+    End Sub
+
 End Class
