@@ -128,6 +128,8 @@ namespace Microsoft.Data.SqlClient
                 // The filegroup the table is stored in (ON [PRIMARY]): SQLite has one file.
                 s = Regex.Replace(s, @"\)\s*ON\s+(\[PRIMARY\]|""PRIMARY""|PRIMARY)\s*;?\s*$", ")", I);
             }
+            // A number run into the keyword after it (ID = 1GROUP BY ...): T-SQL reads them as two tokens, SQLite needs a space.
+            s = Regex.Replace(s, @"(?<![\w.])(\d+(?:\.\d+)?)(?=(GROUP|ORDER|AND|OR|FROM|WHERE|UNION|HAVING)\b)", "$1 ", I);
             s = TableVariables(s);
             s = TempTables(s, lits);
             s = StuffForXmlPath(s);

@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -357,6 +357,14 @@ namespace Microsoft.Data.SqlClient
                     for (int i = 0; i + 3 < n.Length; i += 2) len += Math.Sqrt(Math.Pow(n[i + 2] - n[i], 2) + Math.Pow(n[i + 3] - n[i + 1], 2));
                 return len;
             }
+        }
+
+        /// <summary>ISNUMERIC(x): 1 when x reads as a number (integer or decimal, optional sign), else 0.</summary>
+        [SqliteFunction(Name = "ISNUMERIC", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class IsNumeric : SqliteFunction
+        {
+            public override object Invoke(object[] a) =>
+                a[0] is long || a[0] is double || decimal.TryParse(Text(a[0]) ?? "", NumberStyles.Number, CultureInfo.InvariantCulture, out _) ? 1L : 0L;
         }
 
         /// <summary>The database's function dbo.f_wfp_GetFileName(path): the file name after the path's last \ or /.</summary>

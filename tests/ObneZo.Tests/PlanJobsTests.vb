@@ -320,4 +320,42 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM FOERDER_KOPF").Rows.Count)
     End Sub
 
+    ''' <summary>The standing-timber node's Neu (c_mdiRun.RunF_Steh with id 0): number, organisation, growth region, factor and date given.</summary>
+    Private Sub InNewProtocol(pSteps As Action(Of Global.ObneZo.F_StehProtokol))
+        Sql("INSERT INTO T_STEH_WUCHSREGION (KURZ, LANG) VALUES (N'SW', N'Schwarzwald')")
+        InForm(Of Global.ObneZo.F_StehProtokol)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "STEH", 0),
+                                                Sub(f)
+                                                    M(f, "uctNummer").Value = "S-1"
+                                                    For Each h In {"uchACLorg", "uchWuchsRegion"}
+                                                        M(f, h).ValueID = "1"
+                                                        M(f, h).Value = "1"
+                                                    Next
+                                                    M(f, "ucnKorr_Faktor").Value = "1"
+                                                    M(f, "ucdProtokoll").Value = "02.03.2026"
+                                                    pSteps(f)
+                                                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_StehProtokol_New_Saved_ThenChanged()
+        InNewProtocol(Sub(f)
+                          Click(f, "bbiSpeichern")
+                          Click(f, "bbiBearbeiten")
+                          M(f, "uctZusatzText").Value = "Abt. 7"
+                          Click(f, "bbiSpeichern")
+                      End Sub)
+        Assert.Equal("", Messages())
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ACL_ORG, ID_T_STEH_WUCHSREGION, KORR_FAKTOR, ZUSATZTEXT, ID_USERS FROM STEH_PROTOKOLL_KOPF")
+        Assert.Equal(1, k.Rows.Count)
+        Assert.Equal("S-1|1|1|1|Abt. 7|1", String.Join("|", k.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_StehProtokol_NumberOfAnotherProtocol_IsRefused()
+        Sql("INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER) VALUES (N'S-1')")
+        InNewProtocol(Sub(f) Click(f, "bbiSpeichern"))
+        Assert.Contains("FE-SH-01", Messages())
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
+    End Sub
+
 End Class
