@@ -337,14 +337,30 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_StehProtokol_New_Saved_ThenChanged()
+    Public Sub F_StehProtokol_New_Saved_ThenChanged_WithATreeLineOfItsTariffVolume()
+        Sql("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')",
+            "INSERT INTO T_STEH_BHD_STUFEN (STUFE, BHD) VALUES (N'6', 30), (N'7', 35)",
+            "INSERT INTO TSP_STEH_WR_HA_TARIFNR (ID_T_STEH_WUCHSREGION, ID_T_HOLZART, TARIF_NR) VALUES (1, 1, 4)",
+            "INSERT INTO TSP_STEH_TARIFTABELLE (TARIF_NR, ID_T_STEH_BHD_STUFEN, KUBATUR) VALUES (4, 1, 0.9), (4, 2, 1.25)")
         InNewProtocol(Sub(f)
                           Click(f, "bbiSpeichern")
                           Click(f, "bbiBearbeiten")
                           M(f, "uctZusatzText").Value = "Abt. 7"
                           Click(f, "bbiSpeichern")
+                          ' A tree line: spruce, diameter 34 (class 7), two trees.
+                          M(f, "xtcStehProtokoll").SelectedTabPage = M(f, "xtpStamm")
+                          GetType(Global.ObneZo.F_StehProtokol).GetMethod("xtcStehProt_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                          Click(f, "bbiNeu")
+                          M(f, "uchHolzart").ValueID = "1"
+                          M(f, "uchHolzart").Value = "FI"
+                          M(f, "ucnStk").Value = "2"
+                          M(f, "ucnBHD").Value = "34"
+                          GetType(Global.ObneZo.F_StehProtokol).GetMethod("ucnBHD_ValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                          Click(f, "bbiSpeichern")
                       End Sub)
         Assert.Equal("", Messages())
+        Dim t = DorlaVex.C_Data.Table("SELECT ID_T_HOLZART, ID_T_STEH_BHD_STUFEN, STUCK, KUBATUR FROM STEH_PROTOKOLL WHERE ID_STEH_PROTOKOLL_KOPF = 1")
+        Assert.Equal("1|2|2|2.5", String.Join("|", t.Rows(0).ItemArray.Select(Function(v) CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture))))
         Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ACL_ORG, ID_T_STEH_WUCHSREGION, KORR_FAKTOR, ZUSATZTEXT, ID_USERS FROM STEH_PROTOKOLL_KOPF")
         Assert.Equal(1, k.Rows.Count)
         Assert.Equal("S-1|1|1|1|Abt. 7|1", String.Join("|", k.Rows(0).ItemArray))
