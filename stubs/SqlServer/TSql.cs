@@ -88,6 +88,10 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
+            s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
+                Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
+                    ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
@@ -99,7 +103,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
-            s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
+            s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.ST(X|Y)\b", "tsql_geo_coord($1,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STSrid\b", "tsql_geo_srid($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STAs(Text|Binary)\s*\(\s*\)", "tsql_geo_wkt($1)", I);
@@ -124,6 +128,9 @@ namespace Microsoft.Data.SqlClient
                 // The filegroup the table is stored in (ON [PRIMARY]): SQLite has one file.
                 s = Regex.Replace(s, @"\)\s*ON\s+(\[PRIMARY\]|""PRIMARY""|PRIMARY)\s*;?\s*$", ")", I);
             }
+            // A number run into the keyword after it (ID = 1GROUP BY ...): T-SQL reads them as two tokens, SQLite needs a space.
+            s = Regex.Replace(s, @"(?<![\w.])(\d+(?:\.\d+)?)(?=(GROUP|ORDER|AND|OR|FROM|WHERE|UNION|HAVING)\b)", "$1 ", I);
+            s = TableVariables(s);
             s = TempTables(s, lits);
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
@@ -171,6 +178,24 @@ namespace Microsoft.Data.SqlClient
             var m = Regex.Match(body, @"^(INSERT\s+INTO\s+[\w""]+\s*(?:\([^()]*\))?\s*)OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)\s+(.*)$", I | RegexOptions.Singleline);
             if (!m.Success) return s;
             return m.Groups[1].Value + m.Groups[3].Value + " RETURNING " + Regex.Replace(m.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
+        }
+
+        /// <summary>Table variables: DECLARE @t TABLE (columns) is a temp table of the connection (tsql_tv_t), made afresh; UPDATE x
+        /// SET ... OUTPUT INSERTED.c INTO @t WHERE w keeps in it the keys of the rows it changes (taken before the update).</summary>
+        private static string TableVariables(string s)
+        {
+            var names = new List<string>();
+            s = Regex.Replace(s, @"\bDECLARE\s+@(\w+)\s+TABLE\s*(\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
+            {
+                names.Add(m.Groups[1].Value);
+                return "DROP TABLE IF EXISTS temp.tsql_tv_" + m.Groups[1].Value + "; CREATE TEMP TABLE tsql_tv_" + m.Groups[1].Value + " " + m.Groups[2].Value + "; ";
+            }, I);
+            if (names.Count == 0) return s;
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
+                "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
+                + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
+            foreach (var n in names) s = Regex.Replace(s, "@" + n + @"\b", "tsql_tv_" + n, I);
+            return s;
         }
 
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>
