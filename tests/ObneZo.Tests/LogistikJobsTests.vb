@@ -1,0 +1,106 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24, logistics: the records' forms opened as the main window's nodes open them (C_Main_TreeView), on rows the
+''' tests make, on a fresh stand-in database.
+''' </summary>
+Public Class LogistikJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    ''' <summary>The forms' map names the entry assembly: ZenroRaTests gives the runner's domain one.</summary>
+    Shared Sub New()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+    End Sub
+
+    Public Sub New()
+        MyBase.New("logistik-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        SoltaRo.C_LogistikDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+        LanreTo.C_AppSettings.LoadSettings(False)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return p.GetValue(o)
+        Return ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    ''' <summary>The main window's Neu (pId 0) or Bearbeiten on pNode; pStep runs on the opened form of type T once it is shown.</summary>
+    Private Sub InNode(Of T As Form)(ByVal pNode As String, ByVal pId As Integer, ByVal pStep As Action(Of T))
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pStep(f)
+                                    If Not f.IsDisposed Then f.Close()
+                                    If f.Visible Then Throw New Exception("the form stayed open")
+                                Catch ex As Exception
+                                    failure = ex
+                                    f.Dispose()
+                                End Try
+                                main.Close()
+                            End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                Try
+                    tm.Start()
+                    If pId = 0 Then
+                        Global.ObneZo.C_Main_TreeView.tsb_Neu(main, pNode, 0)
+                    Else
+                        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, pNode, pId, False)
+                    End If
+                Catch ex As Exception
+                    failure = ex
+                    main.Close()
+                End Try
+            End Sub))
+        main.ShowDialog()
+        tm.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>A number format for pModul's records, numbers typed by hand allowed.</summary>
+    Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 1, 1)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("M", 50, pModul), DorlaVex.C_Data.ParBindNVarCh("F", 100, pFormat)})
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
+        NumberFormat("LOGBER", "BM-XXX")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
+            Sub(f)
+                M(M(f, "ucControlsBM"), "ucnGesamtMenge").Value = "120"
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-49", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BEREITSMELDUNG").Rows.Count)
+    End Sub
+
+End Class
