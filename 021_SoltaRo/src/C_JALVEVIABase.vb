@@ -777,35 +777,35 @@ Public MustInherit Class C_JALVEVIABase
         Select Case JalveviaTyp
             Case JalveviaType.Transport
                 With DALLogistik.C_Data.Table("SELECT  ID FROM TRANSPORTAUFTRAG WHERE GUID = @pGUID",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)}, False)
                     If .Rows.Count > 0 Then
                         Return .Rows(0).Item("ID").ToString
                     End If
                 End With
             Case JalveviaType.Anlieferung
                 With DALLogistik.C_Data.Table("SELECT  ID FROM ANLIEFERBESTAETIGUNG WHERE GUID = @pGUID",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)}, False)
                     If .Rows.Count > 0 Then
                         Return .Rows(0).Item("ID").ToString
                     End If
                 End With
             Case JalveviaType.Lieferschein, JalveviaType.Lieferantenleiferschien
                 With DALLogistik.C_Data.Table("SELECT  ID FROM LIEFERSCHEIN WHERE GUID = @pGUID",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)}, False)
                     If .Rows.Count > 0 Then
                         Return .Rows(0).Item("ID").ToString
                     End If
                 End With
             Case JalveviaType.Bereitstellungsmeldung
                 With DALLogistik.C_Data.Table("SELECT  ID FROM BEREITSMELDUNG WHERE GUID = @pGUID",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)}, False)
                     If .Rows.Count > 0 Then
                         Return .Rows(0).Item("ID").ToString
                     End If
                 End With
             Case JalveviaType.Annahmeschein
                 With DALLogistik.C_Data.Table("SELECT  ID FROM ANNAHMESCHEIN WHERE GUID = @pGUID",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindNVarCh("pGUID", 50, pGUID)}, False)
                     If .Rows.Count > 0 Then
                         Return .Rows(0).Item("ID").ToString
                     End If

@@ -1,5 +1,7 @@
 -- wfp_BRIRIVO_BEREITSMELDUNG_INS @pID_ACL, @pID_USERS, @pID_USERS_ANDERUNG, @pDATUM_VON, @pDATUM_BIS: a new wood-ready
--- notice of the organisation (ucBRIRIVO_ControlsBM.SaveData writes its fields next); returns its ID.
+-- notice of the organisation, with the key its exchange records name it by (GUID); ucBRIRIVO_ControlsBM.SaveData
+-- writes its fields next; returns its ID.
 INSERT INTO BEREITSMELDUNG (ID_ACL, ID_USERS, ID_USERS_ANDERUNG, DATUM, DATUM_ANDERUNG, DATUM_VON, DATUM_BIS, IST_VORLAGE)
 VALUES (@pID_ACL, @pID_USERS, @pID_USERS_ANDERUNG, GETDATE(), GETDATE(), @pDATUM_VON, @pDATUM_BIS, 0);
+UPDATE BEREITSMELDUNG SET GUID = N'SIN-' + CAST(ID AS NVARCHAR(20)) WHERE ID = IDENT_CURRENT('BEREITSMELDUNG');
 SELECT IDENT_CURRENT('BEREITSMELDUNG') AS ID;

@@ -91,6 +91,34 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub WoodReadyNotice_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsBM")
+                M(uc, "uctNummerExtern").Value = "EXT-7"
+                M(uc, "ucnGesamtMenge").Value = "120"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, NUMMER_EXTERN, MENGE_GESAMT FROM BEREITSMELDUNG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("BM-001", r("NUMMER").ToString)
+        Assert.Equal("EXT-7", r("NUMMER_EXTERN").ToString)
+        Assert.Equal(120D, CDec(r("MENGE_GESAMT")))
+        ' Its exchange record (a new notice: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_SUPPLY_INFORMATION_NOTE N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_BEREITSMELDUNG = " & r("ID").ToString).Rows(0)(0).ToString)
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsBM"), "uctNummerExtern").Value = "EXT-8"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal("EXT-8", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
         NumberFormat("LOGBER", "BM-XXX")
         InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
