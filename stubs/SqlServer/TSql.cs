@@ -137,15 +137,17 @@ namespace Microsoft.Data.SqlClient
             return Unmask(s, lits);
         }
 
-        /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (T-SQL's update
+        /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (or UPDATE table ... FROM
+        /// table JOIN ...) (T-SQL's update
         /// through an alias; the set columns have lost their "a." already): SQLite's UPDATE table AS a SET ... FROM t2 AS a2, ...
         /// WHERE c2 AND ... AND (w). Other text stays.</summary>
         private static string UpdateFrom(string s)
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
-            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|JOIN)\b)(\w+))?\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
+            // UPDATE t ... FROM t JOIN ...: the table itself, without an alias, is the one updated.
+            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[m.Groups[4].Success ? 4 : 3].Value, StringComparison.OrdinalIgnoreCase)) return s;
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
             if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
             var from = new List<string>();
@@ -158,8 +160,8 @@ namespace Microsoft.Data.SqlClient
                 conds.Add("(" + j.Groups[3].Value + ")");
             }
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
-            string alias = m.Groups[4].Value;
-            return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+            string alias = m.Groups[4].Success ? " AS " + m.Groups[4].Value : "";
+            return $"UPDATE {m.Groups[3].Value}{alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
         }
 
         /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's

@@ -84,9 +84,9 @@ Public Class LogistikJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
-    ''' <summary>A number format for pModul's records, numbers typed by hand allowed.</summary>
+    ''' <summary>A number format for pModul's records; the number field is locked to the generated number.</summary>
     Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 1, 1)",
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
                                    {DorlaVex.C_Data.ParBindNVarCh("M", 50, pModul), DorlaVex.C_Data.ParBindNVarCh("F", 100, pFormat)})
     End Sub
 
@@ -116,6 +116,32 @@ Public Class LogistikJobsTests
                 Click(f, "bbiSpeichern")
             End Sub)
         Assert.Equal("EXT-8", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNoticeTemplate_Saved_ThenANoticeMadeFromIt()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM_Vorlage)("BER_MEL_VORLAGE", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsBM")
+                M(uc, "uctNummer").Value = "Vorlage Nord"
+                M(uc, "ucnGesamtMenge").Value = "80"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                M(M(f, "ucControlsFrei"), "uctFreiText1").Value = "Halde 3"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim t = DorlaVex.C_Data.Table("SELECT ID, IST_VORLAGE FROM BEREITSMELDUNG WHERE NUMMER = N'Vorlage Nord'").Rows(0)
+        Assert.True(CBool(t("IST_VORLAGE")))
+        ' The main window's "new from template" on the template node.
+        Dim id = Global.ObneZo.C_BririvoBereitstellung.CreateBereitsMeldungFromVorlage(CInt(t("ID")))
+        Dim r = DorlaVex.C_Data.Table("SELECT BM.NUMMER, BM.IST_VORLAGE, BM.MENGE_GESAMT, BM.ID_T_ME, F.FREITEXT1 FROM BEREITSMELDUNG BM LEFT JOIN BEREITSMELDUNG_FREE F ON F.ID_BEREITSMELDUNG = BM.ID WHERE BM.ID = " & id).Rows(0)
+        Assert.Equal("BM-001", r("NUMMER").ToString)
+        Assert.False(CBool(r("IST_VORLAGE")))
+        Assert.Equal(80D, CDec(r("MENGE_GESAMT")))
+        Assert.Equal(1, CInt(r("ID_T_ME")))
+        Assert.Equal("Halde 3", r("FREITEXT1").ToString)
     End Sub
 
     <Fact>
