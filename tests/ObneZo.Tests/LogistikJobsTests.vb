@@ -145,6 +145,32 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub WoodReadyNotice_CopiedTwice_AsTheMainWindowsCopyAsksHowOften()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, GUID) VALUES (N'BM-001', 50, 0, N'SIN-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG_FREE (ID_BEREITSMELDUNG, FREITEXT1) VALUES (1, N'Halde 3')")
+        ' The count asked for: 2.
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault()
+                                If box Is Nothing Then Exit Sub
+                                tm.Stop()
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 2
+                                box.DialogResult = DialogResult.OK
+                            End Sub
+        tm.Start()
+        Assert.Equal(2, Global.ObneZo.C_BririvoBereitstellung.CopyBereitstellung(New DevExpress.XtraBars.Ribbon.RibbonForm(), "1"))
+        tm.Dispose()
+        Dim t = DorlaVex.C_Data.Table("SELECT BM.NUMMER, BM.MENGE_GESAMT, BM.GUID, F.FREITEXT1 FROM BEREITSMELDUNG BM LEFT JOIN BEREITSMELDUNG_FREE F ON F.ID_BEREITSMELDUNG = BM.ID WHERE BM.ID > 1 ORDER BY BM.ID")
+        Assert.Equal({"BM-002", "BM-003"}, t.Rows.Cast(Of DataRow).Select(Function(r) r("NUMMER").ToString).ToArray())
+        For Each r As DataRow In t.Rows
+            Assert.Equal(50D, CDec(r("MENGE_GESAMT")))
+            Assert.Equal("Halde 3", r("FREITEXT1").ToString)
+        Next
+        Assert.NotEqual(t.Rows(0)("GUID").ToString, t.Rows(1)("GUID").ToString)
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
         NumberFormat("LOGBER", "BM-XXX")
         InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
