@@ -171,6 +171,9 @@ namespace Microsoft.Data.SqlClient
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
             var m = Regex.Match(body, @"^(INSERT\s+INTO\s+[\w""]+\s*(?:\([^()]*\))?\s*)OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)\s+(.*)$", I | RegexOptions.Singleline);
+            // UPDATE t SET ... OUTPUT INSERTED.a [WHERE w]: UPDATE t SET ... [WHERE w] RETURNING a (the changed rows' values).
+            var u = m.Success ? Match.Empty : Regex.Match(body, @"^(UPDATE\s+[\w""]+\s+SET\s+.*?)\s+OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
+            if (u.Success) return u.Groups[1].Value + u.Groups[3].Value + " RETURNING " + Regex.Replace(u.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
             if (!m.Success) return s;
             return m.Groups[1].Value + m.Groups[3].Value + " RETURNING " + Regex.Replace(m.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
         }

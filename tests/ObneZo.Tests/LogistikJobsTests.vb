@@ -171,6 +171,23 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub WoodReadyNotices_ReleasedThenClosed_AsTheMainWindowsActionsDo()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, MENGE_FREIG_ABFRACHT, IST_VORLAGE) VALUES (N'BM-001', 50, NULL, 0), (N'BM-002', 70, 20, 0), (N'BM-003', 90, NULL, 0)")
+        Assert.True(Global.ObneZo.C_BririvoBereitstellung.SetFreigabe("1,2"))
+        Assert.Contains("IN-G1-04", Messages())
+        Assert.True(Global.ObneZo.C_BririvoBereitstellung.SetAbgeschlossen("2"))
+        Dim t = DorlaVex.C_Data.Table("SELECT ID_USERS_FREIGABE, DATUM_FREIGABE, MENGE_FREIG_ABFRACHT, DATUM_ABGESCHLOSSEN FROM BEREITSMELDUNG ORDER BY ID").Rows
+        ' Released: by the user; the quantity released for transport is the whole quantity where none was set.
+        Assert.Equal(1, CInt(t(0)("ID_USERS_FREIGABE")))
+        Assert.Equal(50D, CDec(t(0)("MENGE_FREIG_ABFRACHT")))
+        Assert.Equal(20D, CDec(t(1)("MENGE_FREIG_ABFRACHT")))
+        Assert.True(IsDBNull(t(2)("DATUM_FREIGABE")))
+        Assert.True(IsDBNull(t(2)("MENGE_FREIG_ABFRACHT")))
+        Assert.True(IsDBNull(t(0)("DATUM_ABGESCHLOSSEN")))
+        Assert.False(IsDBNull(t(1)("DATUM_ABGESCHLOSSEN")))
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
         NumberFormat("LOGBER", "BM-XXX")
         InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
