@@ -188,6 +188,38 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub DeliveryConfirmation_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("ANLIEFERBESTAETIGUNG", "DC-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsALB")
+                M(uc, "ucnMenge").Value = "30"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                For Each a In {"uchKunde", "uchLogistikoordinator"}
+                    M(uc, a).ValueID = "1"
+                    M(uc, a).Value = "10"
+                Next
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, MENGE, ID_ADR_KUNDE FROM ANLIEFERBESTAETIGUNG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("DC-001", r("NUMMER").ToString)
+        Assert.Equal(30D, CDec(r("MENGE")))
+        Assert.Equal(1, CInt(r("ID_ADR_KUNDE")))
+        ' Its exchange record (a new confirmation: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_DELIVERY_CONFIRMATION N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_ANLIEFERBESTAETIGUNG = " & r("ID").ToString).Rows(0)(0).ToString)
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsALB"), "ucnMenge").Value = "35"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(35D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM ANLIEFERBESTAETIGUNG").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
         NumberFormat("LOGBER", "BM-XXX")
         InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
