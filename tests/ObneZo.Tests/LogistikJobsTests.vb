@@ -1,0 +1,235 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24, logistics: the records' forms opened as the main window's nodes open them (C_Main_TreeView), on rows the
+''' tests make, on a fresh stand-in database.
+''' </summary>
+Public Class LogistikJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    ''' <summary>The forms' map names the entry assembly: ZenroRaTests gives the runner's domain one.</summary>
+    Shared Sub New()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+    End Sub
+
+    Public Sub New()
+        MyBase.New("logistik-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        SoltaRo.C_LogistikDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+        LanreTo.C_AppSettings.LoadSettings(False)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return p.GetValue(o)
+        Return ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    ''' <summary>The main window's Neu (pId 0) or Bearbeiten on pNode; pStep runs on the opened form of type T once it is shown.</summary>
+    Private Sub InNode(Of T As Form)(ByVal pNode As String, ByVal pId As Integer, ByVal pStep As Action(Of T))
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pStep(f)
+                                    If Not f.IsDisposed Then f.Close()
+                                    If f.Visible Then Throw New Exception("the form stayed open")
+                                Catch ex As Exception
+                                    failure = ex
+                                    f.Dispose()
+                                End Try
+                                main.Close()
+                            End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                Try
+                    tm.Start()
+                    If pId = 0 Then
+                        Global.ObneZo.C_Main_TreeView.tsb_Neu(main, pNode, 0)
+                    Else
+                        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, pNode, pId, False)
+                    End If
+                Catch ex As Exception
+                    failure = ex
+                    main.Close()
+                End Try
+            End Sub))
+        main.ShowDialog()
+        tm.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>A number format for pModul's records; the number field is locked to the generated number.</summary>
+    Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("M", 50, pModul), DorlaVex.C_Data.ParBindNVarCh("F", 100, pFormat)})
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotice_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsBM")
+                M(uc, "uctNummerExtern").Value = "EXT-7"
+                M(uc, "ucnGesamtMenge").Value = "120"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, NUMMER_EXTERN, MENGE_GESAMT FROM BEREITSMELDUNG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("BM-001", r("NUMMER").ToString)
+        Assert.Equal("EXT-7", r("NUMMER_EXTERN").ToString)
+        Assert.Equal(120D, CDec(r("MENGE_GESAMT")))
+        ' Its exchange record (a new notice: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_SUPPLY_INFORMATION_NOTE N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_BEREITSMELDUNG = " & r("ID").ToString).Rows(0)(0).ToString)
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsBM"), "uctNummerExtern").Value = "EXT-8"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal("EXT-8", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNoticeTemplate_Saved_ThenANoticeMadeFromIt()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM_Vorlage)("BER_MEL_VORLAGE", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsBM")
+                M(uc, "uctNummer").Value = "Vorlage Nord"
+                M(uc, "ucnGesamtMenge").Value = "80"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                M(M(f, "ucControlsFrei"), "uctFreiText1").Value = "Halde 3"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim t = DorlaVex.C_Data.Table("SELECT ID, IST_VORLAGE FROM BEREITSMELDUNG WHERE NUMMER = N'Vorlage Nord'").Rows(0)
+        Assert.True(CBool(t("IST_VORLAGE")))
+        ' The main window's "new from template" on the template node.
+        Dim id = Global.ObneZo.C_BririvoBereitstellung.CreateBereitsMeldungFromVorlage(CInt(t("ID")))
+        Dim r = DorlaVex.C_Data.Table("SELECT BM.NUMMER, BM.IST_VORLAGE, BM.MENGE_GESAMT, BM.ID_T_ME, F.FREITEXT1 FROM BEREITSMELDUNG BM LEFT JOIN BEREITSMELDUNG_FREE F ON F.ID_BEREITSMELDUNG = BM.ID WHERE BM.ID = " & id).Rows(0)
+        Assert.Equal("BM-001", r("NUMMER").ToString)
+        Assert.False(CBool(r("IST_VORLAGE")))
+        Assert.Equal(80D, CDec(r("MENGE_GESAMT")))
+        Assert.Equal(1, CInt(r("ID_T_ME")))
+        Assert.Equal("Halde 3", r("FREITEXT1").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotice_CopiedTwice_AsTheMainWindowsCopyAsksHowOften()
+        NumberFormat("LOGBER", "BM-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, GUID) VALUES (N'BM-001', 50, 0, N'SIN-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG_FREE (ID_BEREITSMELDUNG, FREITEXT1) VALUES (1, N'Halde 3')")
+        ' The count asked for: 2.
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault()
+                                If box Is Nothing Then Exit Sub
+                                tm.Stop()
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 2
+                                box.DialogResult = DialogResult.OK
+                            End Sub
+        tm.Start()
+        Assert.Equal(2, Global.ObneZo.C_BririvoBereitstellung.CopyBereitstellung(New DevExpress.XtraBars.Ribbon.RibbonForm(), "1"))
+        tm.Dispose()
+        Dim t = DorlaVex.C_Data.Table("SELECT BM.NUMMER, BM.MENGE_GESAMT, BM.GUID, F.FREITEXT1 FROM BEREITSMELDUNG BM LEFT JOIN BEREITSMELDUNG_FREE F ON F.ID_BEREITSMELDUNG = BM.ID WHERE BM.ID > 1 ORDER BY BM.ID")
+        Assert.Equal({"BM-002", "BM-003"}, t.Rows.Cast(Of DataRow).Select(Function(r) r("NUMMER").ToString).ToArray())
+        For Each r As DataRow In t.Rows
+            Assert.Equal(50D, CDec(r("MENGE_GESAMT")))
+            Assert.Equal("Halde 3", r("FREITEXT1").ToString)
+        Next
+        Assert.NotEqual(t.Rows(0)("GUID").ToString, t.Rows(1)("GUID").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotices_ReleasedThenClosed_AsTheMainWindowsActionsDo()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, MENGE_FREIG_ABFRACHT, IST_VORLAGE) VALUES (N'BM-001', 50, NULL, 0), (N'BM-002', 70, 20, 0), (N'BM-003', 90, NULL, 0)")
+        Assert.True(Global.ObneZo.C_BririvoBereitstellung.SetFreigabe("1,2"))
+        Assert.Contains("IN-G1-04", Messages())
+        Assert.True(Global.ObneZo.C_BririvoBereitstellung.SetAbgeschlossen("2"))
+        Dim t = DorlaVex.C_Data.Table("SELECT ID_USERS_FREIGABE, DATUM_FREIGABE, MENGE_FREIG_ABFRACHT, DATUM_ABGESCHLOSSEN FROM BEREITSMELDUNG ORDER BY ID").Rows
+        ' Released: by the user; the quantity released for transport is the whole quantity where none was set.
+        Assert.Equal(1, CInt(t(0)("ID_USERS_FREIGABE")))
+        Assert.Equal(50D, CDec(t(0)("MENGE_FREIG_ABFRACHT")))
+        Assert.Equal(20D, CDec(t(1)("MENGE_FREIG_ABFRACHT")))
+        Assert.True(IsDBNull(t(2)("DATUM_FREIGABE")))
+        Assert.True(IsDBNull(t(2)("MENGE_FREIG_ABFRACHT")))
+        Assert.True(IsDBNull(t(0)("DATUM_ABGESCHLOSSEN")))
+        Assert.False(IsDBNull(t(1)("DATUM_ABGESCHLOSSEN")))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryConfirmation_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("ANLIEFERBESTAETIGUNG", "DC-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsALB")
+                M(uc, "ucnMenge").Value = "30"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                For Each a In {"uchKunde", "uchLogistikoordinator"}
+                    M(uc, a).ValueID = "1"
+                    M(uc, a).Value = "10"
+                Next
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, MENGE, ID_ADR_KUNDE FROM ANLIEFERBESTAETIGUNG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("DC-001", r("NUMMER").ToString)
+        Assert.Equal(30D, CDec(r("MENGE")))
+        Assert.Equal(1, CInt(r("ID_ADR_KUNDE")))
+        ' Its exchange record (a new confirmation: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_DELIVERY_CONFIRMATION N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_ANLIEFERBESTAETIGUNG = " & r("ID").ToString).Rows(0)(0).ToString)
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsALB"), "ucnMenge").Value = "35"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(35D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM ANLIEFERBESTAETIGUNG").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
+        NumberFormat("LOGBER", "BM-XXX")
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 0,
+            Sub(f)
+                M(M(f, "ucControlsBM"), "ucnGesamtMenge").Value = "120"
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-49", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BEREITSMELDUNG").Rows.Count)
+    End Sub
+
+End Class
