@@ -25,9 +25,15 @@ namespace DevExpress.XtraEditors
             set { SelectedIndex = Properties.Items.IndexOf(value); }
         }
         protected virtual object ItemValue(object item) { return item; }
+        object lastItem;
+        /// <summary>SelectedIndexChanged is raised only when the selected item changes: not for an equal item, and not for a
+        /// change of the item list (an item no longer in the list counts as none selected).</summary>
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
+            object before = lastItem != null && Properties.Items.IndexOf(lastItem) >= 0 ? lastItem : null;
+            lastItem = SelectedItem;
+            if (Equals(before, lastItem)) return;
             SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
         }
     }

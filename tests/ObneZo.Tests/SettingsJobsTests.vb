@@ -1,0 +1,208 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26: selections, models, settings and the other jobs of the main window's ribbon, opened as the main window
+''' opens them behind the licence check (user 1 of organisation 1, the modules' seats as a valid key gives them).
+''' </summary>
+Public Class SettingsJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-settings-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        SoltaRo.C_LogistikDLL.SetConnectionString = _connStr
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.isLayout_2_0 = True
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim seats As New DataTable
+        For Each c In {"MODULE", "CAP", "ANZAHL", "MODULE_KEY", "MODULE_ID"}
+            seats.Columns.Add(c)
+        Next
+        For Each m In {"BASIS", "HAB", "RECHFA", "AUFTRAGS", "HOLZVERTRAGE"}
+            seats.Rows.Add(m, m, 5, "valid", 0)
+        Next
+        GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, seats)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        If File.Exists(_iniBefore) Then CyvaTra.C_XML.IniXmlConfigOpen(_iniBefore)
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    ''' <summary>
+    ''' Opens the main window and runs pStep on it once it is shown; every other form shown meanwhile goes to pUser
+    ''' (a timer, as the user answers it; what opens a dialog is to be begun with BeginInvoke).
+    ''' </summary>
+    Private Function InMain(ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb), ByVal pUser As Action(Of Form)) As Exception
+        Dim failure As Exception = Nothing
+        Dim f As New Global.ObneZo.F_Main_Ribb()
+        Dim started As Date = Now
+        Dim user As New Timer() With {.Interval = 300}
+        Dim busy As Boolean = False
+        AddHandler user.Tick, Sub()
+                                  If busy Then Exit Sub
+                                  busy = True
+                                  Try
+                                      For Each d As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                          If d Is f OrElse Not d.Visible Then Continue For
+                                          If (Now - started).TotalSeconds > 60 Then d.Close() : Continue For
+                                          pUser(d)
+                                      Next
+                                  Catch ex As Exception
+                                      If failure Is Nothing Then failure = ex
+                                  End Try
+                                  busy = False
+                              End Sub
+        AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+            Sub()
+                Try
+                    user.Start()
+                    pStep(f)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                End Try
+                user.Stop()
+                f.Close()
+            End Sub))
+        _clicked = Nothing
+        Application.Run(f)
+        user.Dispose()
+        If _clicked IsNot Nothing Then Return _clicked
+        Return failure
+    End Function
+
+    ''' <summary>Focuses the navigation node pTag, as the user clicks it.</summary>
+    Private Shared Sub FocusNode(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pTag As String)
+        Dim nbc = Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+        For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).ToList
+            nbc.ActiveGroup = g
+            If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
+            Dim tl = TryCast(g.ControlContainer.Controls(0), DevExpress.XtraTreeList.TreeList)
+            If tl Is Nothing Then Continue For
+            Dim all As New List(Of DevExpress.XtraTreeList.Nodes.TreeListNode)
+            Dim add As Action(Of DevExpress.XtraTreeList.Nodes.TreeListNodes) = Nothing
+            add = Sub(ns)
+                      For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In ns
+                          all.Add(n) : add(n.Nodes)
+                      Next
+                  End Sub
+            add(tl.Nodes)
+            Dim node = all.FirstOrDefault(Function(x) CStr(x.Tag) = pTag)
+            If node IsNot Nothing Then tl.FocusedNode = node : Application.DoEvents() : Exit Sub
+        Next
+        Throw New Exception("no node " & pTag)
+    End Sub
+
+    ''' <summary>Clicks a ribbon item of form d once the user's timer tick is over (its dialog opens then).</summary>
+    Private Shared _clicked As Exception
+
+    Private Shared Sub Click(ByVal d As Form, ByVal pItem As String)
+        Dim item = Field(Of DevExpress.XtraBars.BarItem)(d, pItem)
+        d.BeginInvoke(New Action(Sub()
+                                     Try
+                                         item.PerformClick()
+                                     Catch ex As Exception
+                                         _clicked = ex
+                                     End Try
+                                 End Sub))
+    End Sub
+
+    ''' <summary>In F_Selection: the field "Ort" (the address generator's column 12), "=", "Bonn", inserted as a criterion.</summary>
+    Private Shared Sub CriterionOrtBonn(ByVal d As Form)
+        Dim cbe = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeFeldauswahl")
+        cbe.SelectedIndex = Enumerable.Range(0, cbe.Properties.Items.Count).First(Function(i) CInt(cbe.Properties.Items(i).ID) = 12)
+        Dim op = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeOperator")
+        op.SelectedIndex = Enumerable.Range(0, op.Properties.Items.Count).First(Function(i) CInt(op.Properties.Items(i).ID) = 1)
+        Field(Of Control)(d, "teWert").Text = "Bonn"
+        Field(Of DevExpress.XtraBars.BarItem)(d, "bbiEinfugen").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Selection_SavedAsModel_NarrowsTheAddressList_AndIsRestored()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        Dim rows As New List(Of Integer), restored As String = "", opened As Integer = 0, stage As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                 rows.Add(gv.RowCount)
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick()
+                                 rows.Add(gv.RowCount)
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick() ' shows the model's criteria
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is CalneRio.F_Selection Then
+                                     Dim criteria = Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lbcCriteria")
+                                     If stage = "" Then
+                                         CriterionOrtBonn(d)
+                                         stage = "model" : Click(d, "bbiModelle")
+                                     ElseIf stage = "saved" Then
+                                         stage = "ok" : Click(d, "bbiOK")
+                                     ElseIf stage = "ok" AndAlso d.Tag Is Nothing Then
+                                         restored = Field(Of DevExpress.XtraBars.BarSubItem)(d, "bsiModelle").Caption & ": " & String.Join(" | ", criteria.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                                         d.Tag = "seen" : Click(d, "bbiAbbrechen")
+                                     End If
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX Then
+                                     If stage = "model" Then stage = "name" : Click(d, "bbiSpeichernUnter")
+                                     If stage = "named" Then stage = "saved" : Click(d, "bbiClose")
+                                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                     Field(Of Control)(d, "txtEdit").Text = "Bonner"
+                                     stage = "named" : Field(Of Button)(d, "bOK").PerformClick()
+                                 End If
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal({2, 1}, rows.ToArray)
+        Assert.Equal("Bonner", DorlaVex.C_Data.Table("SELECT NAME FROM MODELS WHERE RELATION = N'SEL_ADR'").Rows.Cast(Of DataRow).Single()(0).ToString)
+        Assert.Matches("^Bonner: .* = Bonn$", restored)
+    End Sub
+
+    <Fact>
+    Public Sub SelectionModel_UnderANameTaken_IsRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Bonner', N'12|1|Ulm', N'SEL_ADR', 1, 0)")
+        Dim stage As String = "", shown As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is CalneRio.F_Selection AndAlso stage = "" Then
+                                     CriterionOrtBonn(d)
+                                     stage = "model" : Click(d, "bbiModelle")
+                                 ElseIf TypeOf d Is CalneRio.F_Selection AndAlso stage = "done" Then
+                                     Click(d, "bbiAbbrechen")
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
+                                     stage = "name" : Click(d, "bbiSpeichernUnter")
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                                     shown = Messages()
+                                     stage = "done" : Click(d, "bbiClose")
+                                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                     Field(Of Control)(d, "txtEdit").Text = "BONNER" ' the name is taken, in other letters
+                                     stage = "named" : Field(Of Button)(d, "bOK").PerformClick()
+                                 End If
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-57", shown)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MODELS").Rows(0)(0)))
+    End Sub
+
+End Class
