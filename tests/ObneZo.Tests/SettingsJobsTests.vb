@@ -11,6 +11,7 @@ Public Class SettingsJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+    Private ReadOnly _printBefore As String = LanviVo.C_SharedData.PathPrintTemp
 
     Public Sub New()
         MyBase.New("obnezo-settings-")
@@ -39,6 +40,7 @@ Public Class SettingsJobsTests
     Public Overrides Sub Dispose()
         GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         LanviVo.C_SharedData.IniFilePath = _iniBefore
+        LanviVo.C_SharedData.PathPrintTemp = _printBefore
         If File.Exists(_iniBefore) Then CyvaTra.C_XML.IniXmlConfigOpen(_iniBefore)
         MyBase.Dispose()
     End Sub
@@ -203,6 +205,33 @@ Public Class SettingsJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.Contains("FE-GL-57", shown)
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MODELS").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub GridExport_EachExportItem_WritesItsFileOfTheNodesList()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        Dim print As String = Path.Combine(_dir, "print")
+        Dim refused As String = "", missing As Boolean = False
+        Dim items = {"bbiExportToHTML", "bbiExportToMHT", "bbiExportToPDF", "bbiExportToRTF", "bbiExportToText", "bbiExportToXLS", "bbiExportToXLSX", "bbiExportToCSV"}
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 LanviVo.C_SharedData.PathPrintTemp = print ' no such folder yet: refused
+                                 Field(Of DevExpress.XtraBars.BarItem)(f, "bbiExportToCSV").PerformClick()
+                                 refused = Messages()
+                                 missing = Not Directory.Exists(print)
+                                 Directory.CreateDirectory(print)
+                                 For Each item In items
+                                     Field(Of DevExpress.XtraBars.BarItem)(f, item).PerformClick()
+                                 Next
+                             End Sub, Sub(d) d.Close())
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-47", refused)
+        Assert.True(missing)
+        Dim written = Directory.GetFiles(print).Select(Function(x) Path.GetExtension(x)).OrderBy(Function(x) x).ToArray()
+        Assert.Equal({".csv", ".html", ".mht", ".pdf", ".rtf", ".txt", ".xls", ".xlsx"}, written)
+        For Each ext In {".csv", ".html", ".txt"}
+            Assert.Contains("Müller", File.ReadAllText(Directory.GetFiles(print, "*" & ext).Single()))
+        Next
     End Sub
 
 End Class
