@@ -72,18 +72,18 @@ Partial Public Class F_Einstellungen
                     Case "LANG"
 
                         .Columns(i).OptionsColumn.AllowEdit = False
-                        .Columns(i).Caption = ColString(1176)
+                        .Columns(i).Caption = ColString("1176")
 
                     Case "FORMATNR"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1177)
+                        .Columns(i).Caption = ColString("1177")
                         .Columns(i).ColumnEdit = FormatColText(20)
 
                     Case "MANUELL"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1178)
+                        .Columns(i).Caption = ColString("1178")
 
 
                         ' The view column index is used as the DataTable column index, so both
@@ -97,7 +97,7 @@ Partial Public Class F_Einstellungen
                     Case "EINGABE"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1465)
+                        .Columns(i).Caption = ColString("1465")
 
                         Dim C As RepositoryItemCheckEdit = FormatColChc(gcFormatVertrag.DataSource.columns(i).DataType)
 
@@ -241,28 +241,28 @@ Partial Public Class F_Einstellungen
                     Case "LANG"
 
                         .Columns(i).OptionsColumn.AllowEdit = False
-                        .Columns(i).Caption = ColString(1176)
+                        .Columns(i).Caption = ColString("1176")
 
                     Case "ACL"
 
                         .Columns(i).OptionsColumn.AllowEdit = False
-                        .Columns(i).Caption = ColString(3157)
+                        .Columns(i).Caption = ColString("3157")
 
                     Case "FORMATNR"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1177)
+                        .Columns(i).Caption = ColString("1177")
                         .Columns(i).ColumnEdit = FormatColText(20)
 
                     Case "MANUELL"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1178)
+                        .Columns(i).Caption = ColString("1178")
 
                     Case "LAST_NUMMER"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(5119)
+                        .Columns(i).Caption = ColString("5119")
                         .Columns(i).ColumnEdit = FormatColNum("########0")
 
                     Case Else
@@ -327,18 +327,18 @@ Partial Public Class F_Einstellungen
                     Case "LANG"
 
                         .Columns(i).OptionsColumn.AllowEdit = False
-                        .Columns(i).Caption = ColString(1176)
+                        .Columns(i).Caption = ColString("1176")
 
                     Case "FORMATNR"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1177)
+                        .Columns(i).Caption = ColString("1177")
                         .Columns(i).ColumnEdit = FormatColText(20)
 
                     Case "MANUELL"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1178)
+                        .Columns(i).Caption = ColString("1178")
 
                     Case Else
 
@@ -455,18 +455,18 @@ Partial Public Class F_Einstellungen
                     Case "LANG"
 
                         .Columns(i).OptionsColumn.AllowEdit = False
-                        .Columns(i).Caption = ColString(1176)
+                        .Columns(i).Caption = ColString("1176")
 
                     Case "FORMATNR"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1177)
+                        .Columns(i).Caption = ColString("1177")
                         .Columns(i).ColumnEdit = FormatColText(20)
 
                     Case "MANUELL"
 
                         .Columns(i).OptionsColumn.AllowEdit = True
-                        .Columns(i).Caption = ColString(1178)
+                        .Columns(i).Caption = ColString("1178")
 
                     Case Else
 

@@ -27,6 +27,9 @@ Public Class SettingsJobsTests
         LanviVo.C_SharedData.isLayout_2_0 = True
         LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
         LanreTo.C_AppSettings.LoadSettings(False)
+        ' As the login sets them on an installation with a master password (the mail settings' passwords; README).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
         Dim seats As New DataTable
         For Each c In {"MODULE", "CAP", "ANZAHL", "MODULE_KEY", "MODULE_ID"}
             seats.Columns.Add(c)
@@ -38,6 +41,8 @@ Public Class SettingsJobsTests
     End Sub
 
     Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.DPAPIEnabled = False
+        LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
         GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
         LanviVo.C_SharedData.IniFilePath = _iniBefore
         LanviVo.C_SharedData.PathPrintTemp = _printBefore
@@ -232,6 +237,59 @@ Public Class SettingsJobsTests
         For Each ext In {".csv", ".html", ".txt"}
             Assert.Contains("Müller", File.ReadAllText(Directory.GetFiles(print, "*" & ext).Single()))
         Next
+    End Sub
+
+    ''' <summary>Runs pOpen (which shows a form of type T modally, as the main window opens it) and pStep on that form once it is shown; the form is closed after.</summary>
+    Private Function OnForm(Of T As Form)(ByVal pOpen As Action(Of Form), ByVal pStep As Action(Of T)) As Exception
+        Dim failure As Exception = Nothing
+        Using host As New Form() With {.ShowInTaskbar = False}
+            Dim user As New Timer() With {.Interval = 300}
+            AddHandler user.Tick, Sub()
+                                      Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                      If f Is Nothing Then Exit Sub
+                                      user.Stop()
+                                      Try
+                                          pStep(f)
+                                      Catch ex As Exception
+                                          failure = ex
+                                      End Try
+                                      f.Close()
+                                  End Sub
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        user.Start()
+                        pOpen(host)
+                    Catch ex As Exception
+                        If failure Is Nothing Then failure = ex
+                    End Try
+                    host.Close()
+                End Sub))
+            _clicked = Nothing
+            Application.Run(host)
+            user.Dispose()
+        End Using
+        Return If(failure, _clicked)
+    End Function
+
+    <Fact>
+    Public Sub GlobalSettings_ASettingSaved_AndModuleKeysNotOfferedWithoutALicenceKey()
+        Dim offered As Boolean = True
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                Dim tabs = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting")
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpAllgemein") ' the general page, as the user picks it
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Field(Of Object)(f, "uccTaskActive").ValueChecked = True
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpLicence")
+                offered = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiLizenzModule").Enabled
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal(1, LanviVo.C_Optionen.GetNumber("MODULE_TASK"))
+        Assert.False(offered)
+        Assert.Equal("", Messages())
     End Sub
 
 End Class
