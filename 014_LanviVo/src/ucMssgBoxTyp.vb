@@ -35,7 +35,7 @@ Public Enum ucMssgBoxTyp
     IconInformation = Info
     Highpriority = Fehler
     CancelCancel = Fehler
-    OKCancel = Fehler
+    OKCancel = Sicher
     allOkCancel = Fehler
     OKabbruch = Fehler
     ErrOk = Fehler

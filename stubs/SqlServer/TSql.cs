@@ -88,6 +88,16 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // BACKUP DATABASE [db] TO DISK = 'file': a copy of the database file (a path's backslashes as this system's separators);
+            // sp_updatestats (its return code selected): the statistics SQLite's planner keeps, rebuilt, and 0.
+            var backup = Regex.Match(s, "^\\s*BACKUP\\s+DATABASE\\s+(\\[[^\\]]*\\]|\\w+)\\s+TO\\s+DISK\\s*=\\s*\u0001(\\d+)\u0002\\s*;?\\s*$", I);
+            if (backup.Success)
+            {
+                int k = int.Parse(backup.Groups[2].Value);
+                lits[k] = lits[k].Replace('\\', System.IO.Path.DirectorySeparatorChar);
+                s = "VACUUM INTO \u0001" + k + "\u0002";
+            }
+            s = Regex.Replace(s, @"^\s*DECLARE\s+@(\w+)\s+INT\s+EXEC(UTE)?\s+@\1\s*=\s*sp_updatestats\s+SELECT\s+@\1\s*;?\s*$", "ANALYZE; SELECT 0", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.

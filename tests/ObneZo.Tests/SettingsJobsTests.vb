@@ -292,4 +292,25 @@ Public Class SettingsJobsTests
         Assert.Equal("", Messages())
     End Sub
 
+    <Fact>
+    Public Sub DatabaseBackup_WritesTheBackupFile_AndStatisticsRun_FromTheirNodes()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-G1-01', N'Datenbank sichern?', N'Back up?'), (N'SI-G1-02', N'Statistik aktualisieren?', N'Update statistics?')")
+        Dim host As Form = Nothing
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DBSICHERN", False) ' no backup folder set: refused
+        Assert.Contains("FE-G1-23", Messages())
+        Dim backups As String = Path.Combine(_dir, "backup")
+        Directory.CreateDirectory(backups)
+        LanviVo.C_Optionen.SetText("SICHERUNG_DB_PATH", backups)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME) VALUES (N'GESICHERT', N'Gesichert')")
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DBSICHERN", False)
+        Dim shown = Messages()
+        Assert.Contains("IN-G1-02", shown)
+        Dim bak = Directory.GetFiles(backups, "*.bak").Single()
+        Dim copy = Text.Encoding.UTF8.GetString(File.ReadAllBytes(bak))
+        Assert.StartsWith("SQLite format 3", copy) ' the stand-in database's copy, with the row made before it
+        Assert.Contains("GESICHERT", copy)
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DB_WARTUNG", False)
+        Assert.Contains("IN-G1-07", Messages())
+    End Sub
+
 End Class
