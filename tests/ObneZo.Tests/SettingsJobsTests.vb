@@ -313,4 +313,33 @@ Public Class SettingsJobsTests
         Assert.Contains("IN-G1-07", Messages())
     End Sub
 
+    <Fact>
+    Public Sub Alert_OnAnAddressRow_SavedFromTheMainWindow_ABackwardPeriodRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim refused As String = "", stage As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR_KU") ' the customers' node
+                                 Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain").FocusedRowHandle = 0
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAlert").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d IsNot CalneRio.F_Alert OrElse stage <> "" Then Exit Sub
+                                 stage = "saved"
+                                 Field(Of Object)(d, "ucrText").Value = "Nur gegen Vorkasse"
+                                 Field(Of Object)(d, "ucdDatumVon").Value = "31.12.2026"
+                                 Field(Of Object)(d, "ucdDatumBis").Value = "01.12.2026" ' before the start: refused
+                                 Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                 refused = Messages()
+                                 Field(Of Object)(d, "ucdDatumBis").Value = ""
+                                 Click(d, "bbiSpeichern")
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-43", refused)
+        Dim alert = DorlaVex.C_Data.Table("SELECT ID_ADR, TEXT FROM ALERT").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(alert("ID_ADR")))
+        Assert.Contains("Nur gegen Vorkasse", alert("TEXT").ToString)
+    End Sub
+
 End Class
