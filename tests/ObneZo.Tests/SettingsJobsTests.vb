@@ -342,4 +342,25 @@ Public Class SettingsJobsTests
         Assert.Contains("Nur gegen Vorkasse", alert("TEXT").ToString)
     End Sub
 
+    <Fact>
+    Public Sub MasterTable_TreeSpecies_NewOneSaved_ATakenShortNameRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        Dim refused As String = ""
+        Dim failure = OnForm(Of CalneRio.F_A_T_HOLZART)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "T_HOLZART", False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                Field(Of Object)(f, "ucnID").Value = 2
+                Field(Of Object)(f, "uctKurz").Value = "fi" ' taken, in other letters
+                Field(Of Object)(f, "uctLang").Value = "Kiefer"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                refused = Messages()
+                Field(Of Object)(f, "uctKurz").Value = "KI"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-05", refused)
+        Assert.Equal("Kiefer", DorlaVex.C_Data.Table("SELECT LANG FROM T_HOLZART WHERE KURZ = N'KI'").Rows.Cast(Of DataRow).Single()(0).ToString)
+    End Sub
+
 End Class
