@@ -92,6 +92,16 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
                     ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
+            // BACKUP DATABASE [db] TO DISK = 'file': a copy of the database file (a path's backslashes as this system's separators);
+            // sp_updatestats (its return code selected): the statistics SQLite's planner keeps, rebuilt, and 0.
+            var backup = Regex.Match(s, "^\\s*BACKUP\\s+DATABASE\\s+(\\[[^\\]]*\\]|\\w+)\\s+TO\\s+DISK\\s*=\\s*\u0001(\\d+)\u0002\\s*;?\\s*$", I);
+            if (backup.Success)
+            {
+                int k = int.Parse(backup.Groups[2].Value);
+                lits[k] = lits[k].Replace('\\', System.IO.Path.DirectorySeparatorChar);
+                s = "VACUUM INTO \u0001" + k + "\u0002";
+            }
+            s = Regex.Replace(s, @"^\s*DECLARE\s+@(\w+)\s+INT\s+EXEC(UTE)?\s+@\1\s*=\s*sp_updatestats\s+SELECT\s+@\1\s*;?\s*$", "ANALYZE; SELECT 0", I);
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.

@@ -1,0 +1,366 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26: selections, models, settings and the other jobs of the main window's ribbon, opened as the main window
+''' opens them behind the licence check (user 1 of organisation 1, the modules' seats as a valid key gives them).
+''' </summary>
+Public Class SettingsJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+    Private ReadOnly _printBefore As String = LanviVo.C_SharedData.PathPrintTemp
+
+    Public Sub New()
+        MyBase.New("obnezo-settings-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        SoltaRo.C_LogistikDLL.SetConnectionString = _connStr
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.isLayout_2_0 = True
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        LanreTo.C_AppSettings.LoadSettings(False)
+        ' As the login sets them on an installation with a master password (the mail settings' passwords; README).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        Dim seats As New DataTable
+        For Each c In {"MODULE", "CAP", "ANZAHL", "MODULE_KEY", "MODULE_ID"}
+            seats.Columns.Add(c)
+        Next
+        For Each m In {"BASIS", "HAB", "RECHFA", "AUFTRAGS", "HOLZVERTRAGE"}
+            seats.Rows.Add(m, m, 5, "valid", 0)
+        Next
+        GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, seats)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.DPAPIEnabled = False
+        LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+        GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        LanviVo.C_SharedData.PathPrintTemp = _printBefore
+        If File.Exists(_iniBefore) Then CyvaTra.C_XML.IniXmlConfigOpen(_iniBefore)
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    ''' <summary>
+    ''' Opens the main window and runs pStep on it once it is shown; every other form shown meanwhile goes to pUser
+    ''' (a timer, as the user answers it; what opens a dialog is to be begun with BeginInvoke).
+    ''' </summary>
+    Private Function InMain(ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb), ByVal pUser As Action(Of Form)) As Exception
+        Dim failure As Exception = Nothing
+        Dim f As New Global.ObneZo.F_Main_Ribb()
+        Dim started As Date = Now
+        Dim user As New Timer() With {.Interval = 300}
+        Dim busy As Boolean = False
+        AddHandler user.Tick, Sub()
+                                  If busy Then Exit Sub
+                                  busy = True
+                                  Try
+                                      For Each d As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                          If d Is f OrElse Not d.Visible Then Continue For
+                                          If (Now - started).TotalSeconds > 60 Then d.Close() : Continue For
+                                          pUser(d)
+                                      Next
+                                  Catch ex As Exception
+                                      If failure Is Nothing Then failure = ex
+                                  End Try
+                                  busy = False
+                              End Sub
+        AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+            Sub()
+                Try
+                    user.Start()
+                    pStep(f)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                End Try
+                user.Stop()
+                f.Close()
+            End Sub))
+        _clicked = Nothing
+        Application.Run(f)
+        user.Dispose()
+        If _clicked IsNot Nothing Then Return _clicked
+        Return failure
+    End Function
+
+    ''' <summary>Focuses the navigation node pTag, as the user clicks it.</summary>
+    Private Shared Sub FocusNode(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pTag As String)
+        Dim nbc = Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+        For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).ToList
+            nbc.ActiveGroup = g
+            If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
+            Dim tl = TryCast(g.ControlContainer.Controls(0), DevExpress.XtraTreeList.TreeList)
+            If tl Is Nothing Then Continue For
+            Dim all As New List(Of DevExpress.XtraTreeList.Nodes.TreeListNode)
+            Dim add As Action(Of DevExpress.XtraTreeList.Nodes.TreeListNodes) = Nothing
+            add = Sub(ns)
+                      For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In ns
+                          all.Add(n) : add(n.Nodes)
+                      Next
+                  End Sub
+            add(tl.Nodes)
+            Dim node = all.FirstOrDefault(Function(x) CStr(x.Tag) = pTag)
+            If node IsNot Nothing Then tl.FocusedNode = node : Application.DoEvents() : Exit Sub
+        Next
+        Throw New Exception("no node " & pTag)
+    End Sub
+
+    ''' <summary>Clicks a ribbon item of form d once the user's timer tick is over (its dialog opens then).</summary>
+    Private Shared _clicked As Exception
+
+    Private Shared Sub Click(ByVal d As Form, ByVal pItem As String)
+        Dim item = Field(Of DevExpress.XtraBars.BarItem)(d, pItem)
+        d.BeginInvoke(New Action(Sub()
+                                     Try
+                                         item.PerformClick()
+                                     Catch ex As Exception
+                                         _clicked = ex
+                                     End Try
+                                 End Sub))
+    End Sub
+
+    ''' <summary>In F_Selection: the field "Ort" (the address generator's column 12), "=", "Bonn", inserted as a criterion.</summary>
+    Private Shared Sub CriterionOrtBonn(ByVal d As Form)
+        Dim cbe = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeFeldauswahl")
+        cbe.SelectedIndex = Enumerable.Range(0, cbe.Properties.Items.Count).First(Function(i) CInt(cbe.Properties.Items(i).ID) = 12)
+        Dim op = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeOperator")
+        op.SelectedIndex = Enumerable.Range(0, op.Properties.Items.Count).First(Function(i) CInt(op.Properties.Items(i).ID) = 1)
+        Field(Of Control)(d, "teWert").Text = "Bonn"
+        Field(Of DevExpress.XtraBars.BarItem)(d, "bbiEinfugen").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Selection_SavedAsModel_NarrowsTheAddressList_AndIsRestored()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        Dim rows As New List(Of Integer), restored As String = "", opened As Integer = 0, stage As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                 rows.Add(gv.RowCount)
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick()
+                                 rows.Add(gv.RowCount)
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick() ' shows the model's criteria
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is CalneRio.F_Selection Then
+                                     Dim criteria = Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lbcCriteria")
+                                     If stage = "" Then
+                                         CriterionOrtBonn(d)
+                                         stage = "model" : Click(d, "bbiModelle")
+                                     ElseIf stage = "saved" Then
+                                         stage = "ok" : Click(d, "bbiOK")
+                                     ElseIf stage = "ok" AndAlso d.Tag Is Nothing Then
+                                         restored = Field(Of DevExpress.XtraBars.BarSubItem)(d, "bsiModelle").Caption & ": " & String.Join(" | ", criteria.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                                         d.Tag = "seen" : Click(d, "bbiAbbrechen")
+                                     End If
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX Then
+                                     If stage = "model" Then stage = "name" : Click(d, "bbiSpeichernUnter")
+                                     If stage = "named" Then stage = "saved" : Click(d, "bbiClose")
+                                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                     Field(Of Control)(d, "txtEdit").Text = "Bonner"
+                                     stage = "named" : Field(Of Button)(d, "bOK").PerformClick()
+                                 End If
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal({2, 1}, rows.ToArray)
+        Assert.Equal("Bonner", DorlaVex.C_Data.Table("SELECT NAME FROM MODELS WHERE RELATION = N'SEL_ADR'").Rows.Cast(Of DataRow).Single()(0).ToString)
+        Assert.Matches("^Bonner: .* = Bonn$", restored)
+    End Sub
+
+    <Fact>
+    Public Sub SelectionModel_UnderANameTaken_IsRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Bonner', N'12|1|Ulm', N'SEL_ADR', 1, 0)")
+        Dim stage As String = "", shown As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSelektion").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is CalneRio.F_Selection AndAlso stage = "" Then
+                                     CriterionOrtBonn(d)
+                                     stage = "model" : Click(d, "bbiModelle")
+                                 ElseIf TypeOf d Is CalneRio.F_Selection AndAlso stage = "done" Then
+                                     Click(d, "bbiAbbrechen")
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
+                                     stage = "name" : Click(d, "bbiSpeichernUnter")
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                                     shown = Messages()
+                                     stage = "done" : Click(d, "bbiClose")
+                                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                     Field(Of Control)(d, "txtEdit").Text = "BONNER" ' the name is taken, in other letters
+                                     stage = "named" : Field(Of Button)(d, "bOK").PerformClick()
+                                 End If
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-57", shown)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MODELS").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub GridExport_EachExportItem_WritesItsFileOfTheNodesList()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        Dim print As String = Path.Combine(_dir, "print")
+        Dim refused As String = "", missing As Boolean = False
+        Dim items = {"bbiExportToHTML", "bbiExportToMHT", "bbiExportToPDF", "bbiExportToRTF", "bbiExportToText", "bbiExportToXLS", "bbiExportToXLSX", "bbiExportToCSV"}
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 LanviVo.C_SharedData.PathPrintTemp = print ' no such folder yet: refused
+                                 Field(Of DevExpress.XtraBars.BarItem)(f, "bbiExportToCSV").PerformClick()
+                                 refused = Messages()
+                                 missing = Not Directory.Exists(print)
+                                 Directory.CreateDirectory(print)
+                                 For Each item In items
+                                     Field(Of DevExpress.XtraBars.BarItem)(f, item).PerformClick()
+                                 Next
+                             End Sub, Sub(d) d.Close())
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-47", refused)
+        Assert.True(missing)
+        Dim written = Directory.GetFiles(print).Select(Function(x) Path.GetExtension(x)).OrderBy(Function(x) x).ToArray()
+        Assert.Equal({".csv", ".html", ".mht", ".pdf", ".rtf", ".txt", ".xls", ".xlsx"}, written)
+        For Each ext In {".csv", ".html", ".txt"}
+            Assert.Contains("Müller", File.ReadAllText(Directory.GetFiles(print, "*" & ext).Single()))
+        Next
+    End Sub
+
+    ''' <summary>Runs pOpen (which shows a form of type T modally, as the main window opens it) and pStep on that form once it is shown; the form is closed after.</summary>
+    Private Function OnForm(Of T As Form)(ByVal pOpen As Action(Of Form), ByVal pStep As Action(Of T)) As Exception
+        Dim failure As Exception = Nothing
+        Using host As New Form() With {.ShowInTaskbar = False}
+            Dim user As New Timer() With {.Interval = 300}
+            AddHandler user.Tick, Sub()
+                                      Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                      If f Is Nothing Then Exit Sub
+                                      user.Stop()
+                                      Try
+                                          pStep(f)
+                                      Catch ex As Exception
+                                          failure = ex
+                                      End Try
+                                      f.Close()
+                                  End Sub
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        user.Start()
+                        pOpen(host)
+                    Catch ex As Exception
+                        If failure Is Nothing Then failure = ex
+                    End Try
+                    host.Close()
+                End Sub))
+            _clicked = Nothing
+            Application.Run(host)
+            user.Dispose()
+        End Using
+        Return If(failure, _clicked)
+    End Function
+
+    <Fact>
+    Public Sub GlobalSettings_ASettingSaved_AndModuleKeysNotOfferedWithoutALicenceKey()
+        Dim offered As Boolean = True
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                Dim tabs = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting")
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpAllgemein") ' the general page, as the user picks it
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Field(Of Object)(f, "uccTaskActive").ValueChecked = True
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpLicence")
+                offered = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiLizenzModule").Enabled
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal(1, LanviVo.C_Optionen.GetNumber("MODULE_TASK"))
+        Assert.False(offered)
+        Assert.Equal("", Messages())
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseBackup_WritesTheBackupFile_AndStatisticsRun_FromTheirNodes()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-G1-01', N'Datenbank sichern?', N'Back up?'), (N'SI-G1-02', N'Statistik aktualisieren?', N'Update statistics?')")
+        Dim host As Form = Nothing
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DBSICHERN", False) ' no backup folder set: refused
+        Assert.Contains("FE-G1-23", Messages())
+        Dim backups As String = Path.Combine(_dir, "backup")
+        Directory.CreateDirectory(backups)
+        LanviVo.C_Optionen.SetText("SICHERUNG_DB_PATH", backups)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME) VALUES (N'GESICHERT', N'Gesichert')")
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DBSICHERN", False)
+        Dim shown = Messages()
+        Assert.Contains("IN-G1-02", shown)
+        Dim bak = Directory.GetFiles(backups, "*.bak").Single()
+        Dim copy = Text.Encoding.UTF8.GetString(File.ReadAllBytes(bak))
+        Assert.StartsWith("SQLite format 3", copy) ' the stand-in database's copy, with the row made before it
+        Assert.Contains("GESICHERT", copy)
+        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "DB_WARTUNG", False)
+        Assert.Contains("IN-G1-07", Messages())
+    End Sub
+
+    <Fact>
+    Public Sub Alert_OnAnAddressRow_SavedFromTheMainWindow_ABackwardPeriodRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim refused As String = "", stage As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR_KU") ' the customers' node
+                                 Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain").FocusedRowHandle = 0
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAlert").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d IsNot CalneRio.F_Alert OrElse stage <> "" Then Exit Sub
+                                 stage = "saved"
+                                 Field(Of Object)(d, "ucrText").Value = "Nur gegen Vorkasse"
+                                 Field(Of Object)(d, "ucdDatumVon").Value = "31.12.2026"
+                                 Field(Of Object)(d, "ucdDatumBis").Value = "01.12.2026" ' before the start: refused
+                                 Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                 refused = Messages()
+                                 Field(Of Object)(d, "ucdDatumBis").Value = ""
+                                 Click(d, "bbiSpeichern")
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-43", refused)
+        Dim alert = DorlaVex.C_Data.Table("SELECT ID_ADR, TEXT FROM ALERT").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(alert("ID_ADR")))
+        Assert.Contains("Nur gegen Vorkasse", alert("TEXT").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub MasterTable_TreeSpecies_NewOneSaved_ATakenShortNameRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        Dim refused As String = ""
+        Dim failure = OnForm(Of CalneRio.F_A_T_HOLZART)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "T_HOLZART", False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                Field(Of Object)(f, "ucnID").Value = 2
+                Field(Of Object)(f, "uctKurz").Value = "fi" ' taken, in other letters
+                Field(Of Object)(f, "uctLang").Value = "Kiefer"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                refused = Messages()
+                Field(Of Object)(f, "uctKurz").Value = "KI"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-05", refused)
+        Assert.Equal("Kiefer", DorlaVex.C_Data.Table("SELECT LANG FROM T_HOLZART WHERE KURZ = N'KI'").Rows.Cast(Of DataRow).Single()(0).ToString)
+    End Sub
+
+End Class
