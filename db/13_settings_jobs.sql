@@ -31,8 +31,6 @@ GO
 ALTER TABLE T_KAT_ADRESS ADD IST_VERTRAGNR_EINGABE BIT NULL
 GO
 -- Whether an address category holds suppliers (017 KategoryAddress, read as the main window loads its categories).
-ALTER TABLE T_KAT_ADRESS ADD IST_LIEFERANT BIT NULL
-GO
 -- When an alert (F_Alert) was made and changed, and by whom.
 ALTER TABLE ALERT ADD DATUM DATETIME NULL
 GO
