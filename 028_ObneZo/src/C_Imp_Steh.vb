@@ -283,7 +283,7 @@ Partial Public Class C_Imp_Steh
                         If arrTxtArrays(1) = "" Then
                             writeErrorFile(1, 1)
                             Exit For
-                        ElseIf UCase(arrTxtArrays(1)) <> UCase(Mid(pFilename, InStrRev(pFilename, "\") + 1, InStrRev(pFilename, ".") - 1 - InStrRev(pFilename, "\"))) Then
+                        ElseIf UCase(arrTxtArrays(1)) <> UCase(IO.Path.GetFileNameWithoutExtension(pFilename)) Then
                             writeErrorFile(7, 1)
                             Exit For
                         End If

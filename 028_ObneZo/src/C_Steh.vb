@@ -13,9 +13,9 @@ Public Class C_Steh
         Dim dt As DataTable = C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF WHERE NUMMER = @NUMMER", {C_Data.ParBindNVarCh("NUMMER", 12, pNummer)})
         If dt.Rows.Count > 0 Then Return If(pMode = 1, -CInt(dt.Rows(0)("ID")), CInt(dt.Rows(0)("ID")))
         If pMode <> 1 Then Return 0
-        dt = C_Data.Table("INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL, ID_USERS, DATUM) VALUES (@NUMMER, @ID_ACL, @ID_USERS, GETDATE()) SELECT SCOPE_IDENTITY()",
+        C_Data.ExecuteSQL("INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL, ID_USERS, DATUM) VALUES (@NUMMER, @ID_ACL, @ID_USERS, GETDATE())",
                           {C_Data.ParBindNVarCh("NUMMER", 12, pNummer), C_Data.ParBindInt32("ID_ACL", C_SharedData.ID_ACL), C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)})
-        Return CInt(dt.Rows(0)(0))
+        Return existFileInMDB(pNummer, 2)
     End Function
 
     ''' <summary>

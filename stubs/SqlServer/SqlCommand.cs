@@ -46,6 +46,7 @@ namespace Microsoft.Data.SqlClient
             // A batch that is only a procedure's name runs that procedure, as on SQL Server.
             if (CommandType == CommandType.Text && Regex.IsMatch(sql, @"^\s*(?!(COMMIT|ROLLBACK|BEGIN|END)\b)[\w.\[\]]+\s*;?\s*$", RegexOptions.IgnoreCase)) sql = ProcedureText(sql.Trim().TrimEnd(';'));
             sql = TableFromProcedure(sql);
+            sql = TableVariableOutput(sql);
             sql = TSqlMerge.Rewrite(sql);
             sql = TSqlOrderBy.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
@@ -90,6 +91,30 @@ namespace Microsoft.Data.SqlClient
             string body = ProcedureText(e.Groups[2].Value).Trim().TrimEnd(';');
             string rest = Regex.Replace(sql.Substring(i + e.Length), "@" + table + @"\b", "tbl_" + table, RegexOptions.IgnoreCase);
             return "WITH tbl_" + table + " (" + string.Join(",", names) + ") AS (\n" + body + "\n) " + rest;
+        }
+
+        /// <summary>
+        /// DECLARE @T TABLE (columns), then statements one a line, some INSERT INTO t (...) OUTPUT INSERTED.c INTO @T ...,
+        /// and last a SELECT from @T: @T becomes a temporary table of the connection, and each such INSERT is followed
+        /// by one that puts the new row's c into it.
+        /// </summary>
+        private static string TableVariableOutput(string sql)
+        {
+            var o = RegexOptions.IgnoreCase;
+            var m = Regex.Match(sql, @"^\s*DECLARE\s+@(\w+)\s+TABLE\s*\(([^()]*)\)", o);
+            if (!m.Success || !Regex.IsMatch(sql, @"\bOUTPUT\s+INSERTED\s*\.\s*\w+\s+INTO\s+@" + m.Groups[1].Value + @"\b", o)) return sql;
+            string t = m.Groups[1].Value, tmp = "tsql_tv_" + t;
+            string rest = Regex.Replace(sql.Substring(m.Length), @"\s+(?=SELECT\b[^\r\n]*\bFROM\s+@" + t + @"\b)", "\n", o);
+            var batch = new System.Collections.Generic.List<string> { "DROP TABLE IF EXISTS temp." + tmp, "CREATE TEMP TABLE " + tmp + " (" + m.Groups[2].Value + ")" };
+            foreach (string st in Regex.Split(rest, @"[\r\n]+\s*(?=(?:INSERT|UPDATE|DELETE|SELECT)\b)", o))
+            {
+                if (st.Trim() == "") continue;
+                var ins = Regex.Match(st, @"^\s*INSERT\s+INTO\s+([\w\[\]""]+)[\s\S]*?(\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@" + t + @"\b)", o);
+                if (!ins.Success) { batch.Add(Regex.Replace(st, "@" + t + @"\b", tmp, o)); continue; }
+                batch.Add(st.Remove(ins.Groups[2].Index, ins.Groups[2].Length));
+                batch.Add("INSERT INTO " + tmp + " SELECT " + ins.Groups[3].Value + " FROM " + ins.Groups[1].Value + " WHERE rowid = last_insert_rowid()");
+            }
+            return string.Join(";\n", batch);
         }
 
         private string ProcedureText(string name)
