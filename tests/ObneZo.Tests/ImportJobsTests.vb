@@ -34,7 +34,7 @@ Public Class ImportJobsTests
         For Each c In {"MODULE", "CAP", "ANZAHL", "MODULE_KEY", "MODULE_ID"}
             seats.Columns.Add(c)
         Next
-        For Each mo In {"BASIS", "HAB", "HOLZVERTRAGE", "IMP_XML", "LOGISTIK", "STEH", "WPF"}
+        For Each mo In {"BASIS", "HAB", "HOLZVERTRAGE", "HOLZVERTRAGE_ABR", "IMP_XML", "LOGISTIK", "STEH", "WPF"}
             seats.Rows.Add(mo, mo, 5, "valid", 0)
         Next
         GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, seats)
@@ -167,6 +167,70 @@ Public Class ImportJobsTests
                 Assert.False(IO.File.Exists(file))
             End Sub)
         Assert.Equal(2, CInt(DorlaVex.C_Data.Table("SELECT ID_T_HOLZART FROM STEH_PROTOKOLL").Rows(0)(0)))
+    End Sub
+
+    ' A contract file: one head (its category's type, number, external number, date) and one quantity line (name,
+    ' amount, unit, selected tree species); the model the user keeps for contract imports.
+    Private Function VertragFile() As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTVERTRAG', 1, 1)")
+        Dim file As String = Path.Combine(_dir, "PFAD_VERTRAG", "V1.xml")
+        System.IO.File.WriteAllText(file, "<VERTRAG><VERTRAG_KOPF><Vertrag_Id>1</Vertrag_Id><TYP>KAUF</TYP><NUMMER>V-IMP-1</NUMMER>" &
+            "<VERTRAG_NR_EXTERN>EXT-7</VERTRAG_NR_EXTERN><DATUM_VERTRAG>04.05.2026</DATUM_VERTRAG></VERTRAG_KOPF><VERTRAG_MENGEN>" &
+            "<Vertrag_Id>1</Vertrag_Id><BEZEICHNUNG>Fichte</BEZEICHNUNG><MENGE>120</MENGE><T_ME_KURZ>fm</T_ME_KURZ><SELEKTION_NG>57|8|FI</SELEKTION_NG>" &
+            "</VERTRAG_MENGEN></VERTRAG>")
+        Return file
+    End Function
+
+    ''' <summary>On IMPORTVERTRAG the file is read in with Einlesen; its import form lists the file's contracts and imports them.</summary>
+    Private Sub ImportVertrag(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb))
+        InMainWindow(
+            Sub(f)
+                FocusNode(f, "IMPORTVERTRAG")
+                ReadIn(f, pFile)
+                Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_Vertrag)().Single()
+                Dim gv = M(fi, "gvImpFile")
+                Assert.Equal({"V-IMP-1"}, Enumerable.Range(0, gv.RowCount).Select(Function(i) gv.GetRowCellValue(i, "NUMMER").ToString).ToArray)
+                CType(M(fi, "bbiImport"), DevExpress.XtraBars.BarItem).PerformClick()
+                Application.DoEvents()
+                pAfter(f)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTVERTRAG_Einlesen_ImportsTheContract_AndItIsListed()
+        Dim file As String = VertragFile()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'HOLZVERTRAGE_KAUF', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HOLZVERTRAGE_KAUF', 1, 1)")
+        ImportVertrag(file,
+            Sub(f)
+                Assert.Contains("In-GL-23", Messages())
+                Assert.Empty(Application.OpenForms.OfType(Of Global.ObneZo.F_Import_Vertrag)())
+                Assert.False(IO.File.Exists(file))
+                FocusNode(f, "HOLZVERTRAGE_KAUF")
+                Assert.Equal({"1"}, Listed(f, "ID"))
+            End Sub)
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, VERTRAG_NR_EXTERN, DATUM_VERTRAG, ID_T_KAT_ADRESS FROM VERTRAG_KOPF").Rows(0)
+        Assert.Equal({"V-IMP-1", "EXT-7", "1"}, {k(0).ToString, k(1).ToString, k(3).ToString})
+        Assert.Equal(New Date(2026, 5, 4), CDate(k(2)))
+        Dim q = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, MENGE, ID_T_ME, SELEKTION_NG FROM VERTRAG_MENGEN WHERE ID_VERTRAG = 1").Rows(0)
+        Assert.Equal({"Fichte", "1", "57|8|FI"}, {q(0).ToString, q(2).ToString, q(3).ToString})
+        Assert.Equal(120D, CDec(q(1)))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTVERTRAG_NumberInUse_IsRefused()
+        Dim file As String = VertragFile()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER) VALUES (N'V-IMP-1')")
+        ImportVertrag(file,
+            Sub(f)
+                Assert.Contains("FE-GL-02", Messages())
+                Assert.Single(Application.OpenForms.OfType(Of Global.ObneZo.F_Import_Vertrag)())
+            End Sub)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_KOPF").Rows.Count)
+        Assert.True(IO.File.Exists(file))
     End Sub
 
 End Class
