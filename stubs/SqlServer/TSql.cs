@@ -231,16 +231,19 @@ namespace Microsoft.Data.SqlClient
             while ((m = re.Match(s)).Success)
             {
                 int depth = 0, end = m.Index + m.Length;
+                // A part of a UNION: SQLite takes LIMIT there only in a subquery of its own.
+                bool union = Regex.IsMatch(s.Substring(0, m.Index), @"\bUNION(\s+ALL)?\s*$", I);
                 while (end < s.Length)
                 {
                     char c = s[end];
                     if (c == '(') depth++;
                     else if (c == ')') { if (depth == 0) break; depth--; }
                     else if (c == ';' && depth == 0) break;
+                    else if (depth == 0 && Regex.IsMatch(s.Substring(end), @"^\bUNION\b", I)) { union = true; break; }
                     end++;
                 }
-                s = s.Substring(0, m.Index) + "SELECT" + m.Groups[1].Value + " " + s.Substring(m.Index + m.Length, end - m.Index - m.Length).TrimEnd()
-                    + " LIMIT " + m.Groups[3].Value + s.Substring(end);
+                string part = "SELECT" + m.Groups[1].Value + " " + s.Substring(m.Index + m.Length, end - m.Index - m.Length).TrimEnd() + " LIMIT " + m.Groups[3].Value;
+                s = s.Substring(0, m.Index) + (union ? "SELECT * FROM (" + part + ") " : part) + s.Substring(end);
             }
             return s;
         }

@@ -26,7 +26,7 @@ Public Class ImportJobsTests
         LanviVo.C_SharedData.isLayout_2_0 = True
         LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
         LanreTo.C_AppSettings.LoadSettings(False)
-        For Each col In {"PFAD_STEH", "PFAD_JALVEVIA", "PFAD_MOBILNG", "PFAD_WFP", "PFAD_VERTRAG"}
+        For Each col In {"PFAD_STEH", "PFAD_ELDAT", "PFAD_JALVEVIA", "PFAD_MOBILNG", "PFAD_WFP", "PFAD_VERTRAG"}
             Directory.CreateDirectory(Path.Combine(_dir, col))
             DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET " & col & " = @P WHERE ID = 1", {DorlaVex.C_Data.ParBindNVarCh("P", 500, Path.Combine(_dir, col))})
         Next
@@ -196,6 +196,7 @@ Public Class ImportJobsTests
                 CType(M(fi, "bbiImport"), DevExpress.XtraBars.BarItem).PerformClick()
                 Application.DoEvents()
                 pAfter(f)
+                fi.Dispose()
             End Sub)
     End Sub
 
@@ -230,6 +231,58 @@ Public Class ImportJobsTests
                 Assert.Single(Application.OpenForms.OfType(Of Global.ObneZo.F_Import_Vertrag)())
             End Sub)
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_KOPF").Rows.Count)
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
+    ' A mobile recorder's list: its head (name, date, state, UUID) and two logs (type 1: species, count, volume).
+    Private Function NgFile() As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, RM, MWH, TRANSP) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, RM, MWH, TRANSP) VALUES (N'rm', N'Raummeter', 0, 1, 0, 0)")
+        Dim file As String = Path.Combine(_dir, "PFAD_MOBILNG", "L1.xml")
+        System.IO.File.WriteAllText(file, "<NG><Liste><Kopfdaten><LISTE>L1</LISTE><DATUM>04.05.2026</DATUM><DU_STAT>A</DU_STAT><UUID>u-1</UUID></Kopfdaten>" &
+            "<Holz><ID_TYPE>1</ID_TYPE><HA>FI</HA><STUECK>3</STUECK><FM>2.5</FM></Holz><Holz><ID_TYPE>1</ID_TYPE><HA>FI</HA><STUECK>2</STUECK><FM>1.5</FM></Holz></Liste></NG>")
+        Return file
+    End Function
+
+    ''' <summary>On IMPORTNGDATEI the file is read in with Einlesen; its import form lists the file's list and imports it.</summary>
+    Private Sub ImportNg(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb))
+        InMainWindow(
+            Sub(f)
+                FocusNode(f, "IMPORTNGDATEI")
+                ReadIn(f, pFile)
+                Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_NG_mobile)().Single()
+                Dim gv = M(fi, "gvImpFile")
+                Assert.Equal({"L1", "5"}, {gv.GetRowCellValue(0, "LISTE").ToString, gv.GetRowCellValue(0, "STUECK").ToString})
+                CType(M(fi, "bbiImport"), DevExpress.XtraBars.BarItem).PerformClick()
+                Application.DoEvents()
+                pAfter(f)
+                fi.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTNGDATEI_Einlesen_ImportsTheMobileList_AndItIsListed()
+        Dim file As String = NgFile()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTNGDATEI', 1, 1)")
+        ImportNg(file,
+            Sub(f)
+                Assert.Contains("In-GL-23", Messages())
+                Assert.False(IO.File.Exists(file))
+                FocusNode(f, "HAB")
+                Assert.Equal({"1"}, Listed(f, "ID"))
+            End Sub)
+        Assert.Equal("L1", DorlaVex.C_Data.Table("SELECT NAME FROM HAB_KOPF").Rows(0)(0))
+        Dim h = DorlaVex.C_Data.Table("SELECT STK, KUBATUR, ID_T_HOLZART FROM HAB WHERE ID_HAB_KOPF = 1 ORDER BY ID")
+        Assert.Equal({"3", "2"}, {h.Rows(0)(0).ToString, h.Rows(1)(0).ToString})
+        Assert.Equal(2.5, CDbl(h.Rows(0)(1)))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTNGDATEI_WithoutAModel_IsRefused()
+        Dim file As String = NgFile()
+        ImportNg(file, Sub(f) Assert.Contains("FE-IE-01", Messages()))
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM HAB_KOPF").Rows.Count)
         Assert.True(IO.File.Exists(file))
     End Sub
 
