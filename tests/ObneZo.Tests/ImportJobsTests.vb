@@ -286,4 +286,35 @@ Public Class ImportJobsTests
         Assert.True(IO.File.Exists(file))
     End Sub
 
+    <Fact>
+    Public Sub IMPORTWFP_Einlesen_ImportsTheList_AndItIsListed()
+        ' A list file: its head (1A: name, date) and two round-wood lines (0A: lot, number, species, ..., count, volume).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, RM, MWH, TRANSP) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTWFP', 1, 1)")
+        Dim file As String = Path.Combine(_dir, "PFAD_WFP", "W1.WFP")
+        System.IO.File.WriteAllText(file, String.Join(vbCrLf, {"""1A"",""W1"",""04.05.2026""",
+                                    """0A"","""",""1"",""FI"","""","""","""","""","""","""","""","""",""3"",""2.5""",
+                                    """0A"","""",""2"",""FI"","""","""","""","""","""","""","""","""",""2"",""1.5"""}))
+        InMainWindow(
+            Sub(f)
+                FocusNode(f, "IMPORTWFP")
+                ReadIn(f, file)
+                Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_WFP)().Single()
+                Dim gv = M(fi, "gvImpFile")
+                Assert.Equal({"W1", "5"}, {gv.GetRowCellValue(0, "LISTE").ToString, gv.GetRowCellValue(0, "STUECK").ToString})
+                CType(M(fi, "bbiImport"), DevExpress.XtraBars.BarItem).PerformClick()
+                Application.DoEvents()
+                Assert.Contains("In-GL-23", Messages())
+                Assert.False(IO.File.Exists(file))
+                fi.Dispose()
+                FocusNode(f, "HAB")
+                Assert.Equal({"1"}, Listed(f, "ID"))
+            End Sub)
+        Assert.Equal("W1", DorlaVex.C_Data.Table("SELECT NAME FROM HAB_KOPF").Rows(0)(0))
+        Dim h = DorlaVex.C_Data.Table("SELECT STK, KUBATUR FROM HAB WHERE ID_HAB_KOPF = 1 ORDER BY ID")
+        Assert.Equal({"3", "2"}, {h.Rows(0)(0).ToString, h.Rows(1)(0).ToString})
+        Assert.Equal(2.5, CDbl(h.Rows(0)(1)))
+    End Sub
+
 End Class
