@@ -1,7 +1,5 @@
 -- The jobs that talk to a server (plain T-SQL): what they read and write.
 -- The contract's XML export and mail (028 C_Vertrag_XML): the head, price and quantity columns it writes.
-ALTER TABLE VERTRAG_KOPF ADD VERTRAG_NR_EXTERN NVARCHAR(50) NULL
-GO
 ALTER TABLE VERTRAG_KOPF ADD RAHMENVERTRAG NVARCHAR(50) NULL
 GO
 ALTER TABLE VERTRAG_KOPF ADD ID_T_RECHNUNGSART INT NULL
@@ -52,8 +50,6 @@ ALTER TABLE VERTRAG_KOPF ADD ID_T_TRANSPORTMITTEL INT NULL
 GO
 ALTER TABLE VERTRAG_KOPF ADD CONFIG_WAREN_2 NVARCHAR(MAX) NULL
 GO
-ALTER TABLE VERTRAG_KOPF ADD IST_EINHEIT_ALS_VERRECH BIT NULL
-GO
 ALTER TABLE VERTRAG_KOPF ADD GUID UNIQUEIDENTIFIER NULL
 GO
 ALTER TABLE VERTRAG_PREIS ADD SUMPREIS DECIMAL(18,4) NULL
@@ -63,15 +59,6 @@ GO
 ALTER TABLE VERTRAG_MENGEN ADD GUID UNIQUEIDENTIFIER NULL
 GO
 CREATE TABLE T_ERFUELLUNGSORT_TYP (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, KURZ NVARCHAR(50) NULL, LANG NVARCHAR(255) NULL)
-GO
--- The contract node's address category (017 xKategoryAddress), read as the node is focused.
-ALTER TABLE T_KAT_ADRESS ADD IST_LIEFERANT BIT NULL
-GO
--- The organisations a framework contract is open to (the contract node's list reads it).
-CREATE TABLE IF NOT EXISTS VERTRAG_RAHMEN (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_VERTRAG_KOPF INT NULL, ID_ACL INT NULL)
-GO
--- The alerts of a contract (the contract node's alert list).
-ALTER TABLE ALERT ADD ID_VERTRAG_KOPF INT NULL
 GO
 -- The dispatch module (028 C_VersandMail, F_VersandMail): the documents of a queued mail or print job, each from the
 -- first source that is set (stored bytes, report template, stored text, file in a folder).
