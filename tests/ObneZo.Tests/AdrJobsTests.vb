@@ -154,9 +154,9 @@ Public Class AdrJobsTests
     Public Sub ExportCsv_WritesTheModelsColumnsOfTheChosenAddresses()
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does: the list generators' own connection
         ' The address list's generator (027's, DEMO_GENERATOR_USE; C_Gen reads the option once per process).
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim before As Object = useNew.GetValue(Nothing)
+        Dim before As Object = useNew.GetValue(Nothing) ' read before the option is set: C_Gen's first read takes a fresh database's value
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         useNew.SetValue(Nothing, True)
         ' The export joins its columns through the old generator, whose start reads the group captions (texts made here).
         DorlaVex.C_Data.ExecuteSQL("WITH N (I) AS (SELECT 2296 UNION ALL SELECT I + 1 FROM N WHERE I < 5037) INSERT INTO STRINGS (ID, STRING_FIX_DE) SELECT I, N'Gruppe' FROM N")

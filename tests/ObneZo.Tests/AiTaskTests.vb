@@ -102,9 +102,9 @@ Public Class AiTaskTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, LESEN_1, LESEN_2, LESEN_3, LESEN_4, SCHREIBEN_0, SCHREIBEN_1, SCHREIBEN_2, SCHREIBEN_3, SCHREIBEN_4) VALUES (N'HIZ_AI', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'HIZ_AI', 1, 1)") ' the user may use the AI
         ' The address columns from 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process).
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim before As Object = useNew.GetValue(Nothing)
+        Dim before As Object = useNew.GetValue(Nothing) ' read before the option is set: C_Gen's first read takes a fresh database's value
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         useNew.SetValue(Nothing, True)
         Dim log = Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG")
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing) ' the disclaimer's boxes are shown: the user says Yes

@@ -130,12 +130,12 @@ Public Class JaldeRioListTests
     Public Sub StoredSelectionNarrowsTheAddressList()
         ' 023's entry points (C_Selection, C_Sel over C_Gen) on the same database, through DorlaVex's connection. C_Gen takes
         ' 027's generators when DEMO_GENERATOR_USE is 1 (read once); the old C_GenOld needs the group captions in STRINGS.
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing) ' read before the option is set: C_Gen's first read takes a fresh database's value
         Exec("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
         ' C_Gen reads the option once per process; another test may have made it read first: the field takes this database's value.
-        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim before As Object = useNew.GetValue(Nothing)
         useNew.SetValue(Nothing, LanviVo.C_Optionen.GetNumber("DEMO_GENERATOR_USE") = 1)
         Try
             Dim names = Function(sel As String)

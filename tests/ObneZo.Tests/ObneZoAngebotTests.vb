@@ -59,9 +59,9 @@ Public Class ObneZoAngebotTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, GLOBAL_MODEL) VALUES (N'Standard', N'', N'AUTOM_RECH_GROUP', 1, 1, 0)")
         ' As F_Rech_AutomAbrech's bbiAutomatGroup opens it: a negative ID asks for the standard model.
         ' The invoice columns come from 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process).
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim before As Object = useNew.GetValue(Nothing)
+        Dim before As Object = useNew.GetValue(Nothing) ' read before the option is set: C_Gen's first read takes a fresh database's value
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
         useNew.SetValue(Nothing, True)
         Try
             Dim id As Integer = -1
