@@ -16,6 +16,9 @@ Partial Public Class F_Rech_Waren
     End Sub
     Public Sub New()
 
+        ' ColString is ReadOnly, so it is filled here, before InitializeComponent, with the keys the form reads.
+        ColString = C_Loc.LoadColString(0, "214,315,327,344,610,685,686,687,688,689,690,691,692,724,725,786,823,824,1646,1651,1679,1737,1761,1817,1818,1819,1820,2682,2683,2684,2901,2902,3235,3236,5298", "")
+        colString2 = C_Loc.LoadColString(2, "752", "")
         'This call is required by the designer.
         InitializeComponent()
 

@@ -46,7 +46,7 @@ Partial Public Class F_Rech_Waren
     ''' This field is not declared WithEvents, so no Handles clause can bind to it. Its events must
     ''' be wired with AddHandler, and removed with RemoveHandler before the instance is replaced.
     ''' </summary>
-    Private uchMwstGutschrift As ucHelp
+    Private uchMwstGutschrift As New ucHelp
 
     Private DXSelCol As GridColumn
     Private IdLogistikWaren As Integer

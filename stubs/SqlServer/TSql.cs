@@ -145,9 +145,9 @@ namespace Microsoft.Data.SqlClient
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
-            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
+            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return UpdateFromJoined(body, s);
             var from = new List<string>();
             var conds = new List<string>();
             foreach (string part in Regex.Split(joins, @"\b(?:INNER\s+)?JOIN\b", I).Where(p => p.Trim() != ""))
@@ -160,6 +160,30 @@ namespace Microsoft.Data.SqlClient
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
             string alias = m.Groups[4].Value;
             return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+        }
+
+        /// <summary>One statement UPDATE x SET ... FROM t [[AS] a] [LEFT] JOIN ... [WHERE w] whose x is t or a (its first FROM table,
+        /// joined as T-SQL joins it): SQLite's UPDATE t AS tsql_upd SET ... FROM t AS a ... WHERE tsql_upd.ID = a.ID AND (w), the
+        /// target being that row of the join (t without an alias is named tsql_src there). Other text stays.</summary>
+        private static string UpdateFromJoined(string body, string s)
+        {
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?\s+((?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*)$", I | RegexOptions.Singleline);
+            if (!m.Success || m.Groups[1].Value.Equals("tsql_upd", StringComparison.OrdinalIgnoreCase)) return s;
+            string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table, rest = m.Groups[5].Value, set = m.Groups[2].Value;
+            if (!m.Groups[1].Value.Equals(alias, StringComparison.OrdinalIgnoreCase)) return s;
+            string where = null;
+            var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+            if (w.Success && w.Groups[1].Value.Count(c => c == '(') == w.Groups[1].Value.Count(c => c == ')')) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
+            string src = alias;
+            if (!m.Groups[4].Success)
+            {
+                src = "tsql_src";
+                var own = new Regex(@"(?<![\w.])" + Regex.Escape(table) + @"\s*\.", I);
+                set = own.Replace(set, src + ".");
+                rest = own.Replace(rest, src + ".");
+                if (where != null) where = own.Replace(where, src + ".");
+            }
+            return $"UPDATE {table} AS tsql_upd SET {set} FROM {table} AS {src} {rest} WHERE tsql_upd.ID = {src}.ID" + (where != null ? $" AND ({where})" : "");
         }
 
         /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's

@@ -1,0 +1,126 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 23: invoices (028 F_Rech), opened as the main window's invoice nodes open them (C_Main_TreeView), on rows the
+''' tests make, on a fresh stand-in database.
+''' </summary>
+Public Class RechJobsTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("rech-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Return o.GetType().GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    ''' <summary>Runs pSteps on the first shown form of type T (a dialog the job opens), then closes it.</summary>
+    Private Shared Function OnDialog(Of T As Form)(pSteps As Action(Of T), failures As List(Of Exception)) As Timer
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pSteps(d)
+                                Catch ex As Exception
+                                    failures.Add(ex)
+                                    d.Dispose() ' an edit left open would keep it from closing
+                                    Exit Sub
+                                End Try
+                                d.Close()
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    ''' <summary>An invoice of the customer category KUNDE that the user may write, opened with the node's Bearbeiten.</summary>
+    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, N'RE-1', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                               If f.Visible Then f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in a dialog; messages: " & Messages(), failures(0))
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_GoodsPosition_Saved_TheTotalsAndTaxComputed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                    Sub(w)
+                        ' A position typed by hand: not picked from the goods catalogue.
+                        M(w, "bciWarenkatalog").Checked = False
+                        Click(w, "bbiNeu")
+                        M(w, "uctBezeichnung").Value = "Forstpflanzen"
+                        M(w, "ucnMenge").Value = "10"
+                        M(w, "ucnEinhpreisNetto").Value = "12"
+                        M(w, "uchMwst").ValueID = "1"
+                        M(w, "uchEinheit").ValueID = "1"
+                        Click(w, "bbiSpeichern")
+                        Click(w, "bbiAbbrechen")
+                    End Sub, failures)
+                    Click(f, "bbiArtPos")
+                End Using
+            End Sub)
+        ' 10 x 12 net at 20 %: the position, the tax row and the header's totals, as C_Rech.MakeTaxes wrote them.
+        Assert.Equal("Forstpflanzen|10|12", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|24|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("120|120|144", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_GoodsPosition_WithoutUnit_IsRefusedWithItsMessage()
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                    Sub(w)
+                        M(w, "bciWarenkatalog").Checked = False
+                        Click(w, "bbiNeu")
+                        M(w, "uctBezeichnung").Value = "Forstpflanzen"
+                        M(w, "ucnMenge").Value = "10"
+                        M(w, "ucnEinhpreisNetto").Value = "12"
+                        Click(w, "bbiSpeichern")
+                        Assert.Contains("FE-GL-49", Messages())
+                        Click(w, "bbiAbbrechen")
+                    End Sub, failures)
+                    Click(f, "bbiArtPos")
+                End Using
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN").Rows.Count)
+    End Sub
+
+End Class
