@@ -123,4 +123,54 @@ Public Class RechJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN").Rows.Count)
     End Sub
 
+    ''' <summary>A new receipt from the BELEGE node's Neu (numbers typed by hand), pSteps run on it once shown.</summary>
+    Private Sub InNewReceipt(pSteps As Action(Of Global.ObneZo.F_Belege))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, MANUELL, STANDART) VALUES (N'BELEG', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "BELEGE", 0)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Belege_New_Saved_TheReceiptIsStored()
+        InNewReceipt(
+            Sub(f)
+                M(f, "uctNummer").Value = "B-1"
+                M(f, "ucnRechnungsBetrag").Value = "80"
+                M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                M(f, "uctZahlungsGrund").Value = "Motorsägenkette"
+                Click(f, "bbiSpeichern")
+                ' Reloaded from the stored header (midetor_BELEGE_KOPF_SEL), its number locked.
+                Assert.Equal("Motorsägenkette", M(f, "uctZahlungsGrund").Value)
+                Assert.True(M(f, "uctNummer").ValueLock)
+            End Sub)
+        Assert.Equal("B-1|1|80|Motorsägenkette|1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, BELEGART, CAST(RECHNUNG_BETRAG AS FLOAT), ZAHLUNGSGRUND, ID_ACL FROM BELEGE_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Belege_New_WithoutAmount_IsRefusedWithItsMessage()
+        InNewReceipt(
+            Sub(f)
+                M(f, "uctNummer").Value = "B-1"
+                M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BELEGE_KOPF").Rows.Count)
+    End Sub
+
 End Class
