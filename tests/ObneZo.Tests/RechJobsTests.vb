@@ -173,4 +173,46 @@ Public Class RechJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BELEGE_KOPF").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_Angebot_GoodsPosition_Saved_TheSumsAndTaxComputed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'A-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
+        Dim failures As New List(Of Exception)
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                                       Sub(w)
+                                           M(w, "bciWarenkatalog").Checked = False
+                                           Click(w, "bbiNeu")
+                                           M(w, "uctBezeichnung").Value = "Wertastung"
+                                           M(w, "ucnMenge").Value = "4"
+                                           M(w, "ucnEinhpreisNetto").Value = "30"
+                                           M(w, "uchMwst").ValueID = "1"
+                                           M(w, "uchEinheit").ValueID = "1"
+                                           Click(w, "bbiSpeichern")
+                                       End Sub, failures)
+                                       Click(f, "bbiArtPos")
+                                   End Using
+                               Catch ex As Exception
+                                   failures.Add(ex)
+                               End Try
+                               f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in the offer; messages: " & Messages(), failures(0))
+        ' 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
+        Assert.Equal("120|120|132", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM ANGEBOT_KOPF WHERE ID = 1").Rows(0).ItemArray))
+        Assert.Equal("1|12|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM ANGEBOT_MWST").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
 End Class
