@@ -128,7 +128,7 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
-            s = UpdateFrom(s);
+            s = string.Join(";", Batch(s).Select(st => DeleteFrom(UpdateFrom(st))));
             s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
@@ -160,6 +160,37 @@ namespace Microsoft.Data.SqlClient
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
             string alias = m.Groups[4].Value;
             return $"UPDATE {m.Groups[3].Value} AS {alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+        }
+
+        /// <summary>The statements of a batch: split at semicolons, and at a new line that begins a statement (T-SQL needs no
+        /// semicolon between statements) where the text before it closes all its brackets and is no WITH's head.</summary>
+        private static IEnumerable<string> Batch(string s)
+        {
+            var parts = new List<string>();
+            foreach (string part in s.Split(';'))
+            {
+                int start = 0;
+                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP)\b)", I))
+                {
+                    string head = part.Substring(start, m.Index - start);
+                    if (head.Trim() == "" || head.Count(c => c == '(') != head.Count(c => c == ')') || Regex.IsMatch(head, @"^\s*WITH\b", I)) continue;
+                    parts.Add(head);
+                    start = m.Index;
+                }
+                parts.Add(part.Substring(start));
+            }
+            return parts;
+        }
+
+        /// <summary>One statement DELETE [FROM] x FROM t [[AS] a] JOIN ... [WHERE w] whose x is t or a: SQLite's DELETE FROM t WHERE
+        /// ID IN (SELECT a.ID FROM t a JOIN ... WHERE w), the rows of t that the join keeps. Other text stays.</summary>
+        private static string DeleteFrom(string s)
+        {
+            var m = Regex.Match(s, @"^(\s*)DELETE\s+(?:FROM\s+)?(\w+)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?(\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s.*)$", I | RegexOptions.Singleline);
+            if (!m.Success) return s;
+            string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table;
+            if (!m.Groups[2].Value.Equals(alias, StringComparison.OrdinalIgnoreCase) && !m.Groups[2].Value.Equals(table, StringComparison.OrdinalIgnoreCase)) return s;
+            return $"{m.Groups[1].Value}DELETE FROM {table} WHERE ID IN (SELECT {alias}.ID FROM {table}" + (m.Groups[4].Success ? " AS " + alias : "") + $"{m.Groups[5].Value})";
         }
 
         /// <summary>One statement UPDATE x SET ... FROM t [[AS] a] [LEFT] JOIN ... [WHERE w] whose x is t or a (its first FROM table,

@@ -76,6 +76,9 @@ Public Class RechJobsTests
     Public Sub F_Rech_GoodsPosition_Saved_TheTotalsAndTaxComputed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        ' A surcharge of 2 % on the sum, over the invoice's selected timber (none here).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ABSCHLAG_TYP (ID, KURZ, LANG, IST_PROZENT, MENGE_AUS, IST_SELEKTION) VALUES (1, 'ZUS', 'Zuschlag', 1, 'SUMME', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_ABSCHLAG (ID_RECH_KOPF, LINE, ID_T_ABSCHLAG_TYP, BEZEICHNUNG, WERT) VALUES (1, 1, 1, N'Zuschlag', 2)")
         Dim failures As New List(Of Exception)
         InInvoice(failures,
             Sub(f)
@@ -99,6 +102,10 @@ Public Class RechJobsTests
         Assert.Equal("Forstpflanzen|10|12", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("1|24|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("120|120|144", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+        ' The surcharge line: 2 % of the sum 120 (its timber selection, a batch on the invoice's timber, kept none).
+        Dim z = DorlaVex.C_Data.Table("SELECT PREIS, PREIS_GRUND FROM RECH_ABSCHLAG WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal(2.4D, CDec(z("PREIS")))
+        Assert.Equal(120D, CDec(z("PREIS_GRUND")))
     End Sub
 
     <Fact>
