@@ -145,7 +145,7 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
-            s = UpdateFrom(s);
+            s = string.Join(";", Batch(s).Select(st => DeleteFrom(UpdateFrom(st))));
             s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
@@ -162,11 +162,10 @@ namespace Microsoft.Data.SqlClient
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
-            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|JOIN)\b)(\w+))?\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            // UPDATE t ... FROM t JOIN ...: the table itself, without an alias, is the one updated.
-            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[m.Groups[4].Success ? 4 : 3].Value, StringComparison.OrdinalIgnoreCase)) return s;
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
+            if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
-            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return s;
+            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return UpdateFromJoined(body, s);
             var from = new List<string>();
             var conds = new List<string>();
             foreach (string part in Regex.Split(joins, @"\b(?:INNER\s+)?JOIN\b", I).Where(p => p.Trim() != ""))
@@ -179,6 +178,61 @@ namespace Microsoft.Data.SqlClient
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
             string alias = m.Groups[4].Success ? " AS " + m.Groups[4].Value : "";
             return $"UPDATE {m.Groups[3].Value}{alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+        }
+
+        /// <summary>The statements of a batch: split at semicolons, and at a new line that begins a statement (T-SQL needs no
+        /// semicolon between statements) where the text before it closes all its brackets and is no WITH's head.</summary>
+        private static IEnumerable<string> Batch(string s)
+        {
+            var parts = new List<string>();
+            foreach (string part in s.Split(';'))
+            {
+                int start = 0;
+                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP)\b)", I))
+                {
+                    string head = part.Substring(start, m.Index - start);
+                    if (head.Trim() == "" || head.Count(c => c == '(') != head.Count(c => c == ')') || Regex.IsMatch(head, @"^\s*WITH\b", I)) continue;
+                    parts.Add(head);
+                    start = m.Index;
+                }
+                parts.Add(part.Substring(start));
+            }
+            return parts;
+        }
+
+        /// <summary>One statement DELETE [FROM] x FROM t [[AS] a] JOIN ... [WHERE w] whose x is t or a: SQLite's DELETE FROM t WHERE
+        /// ID IN (SELECT a.ID FROM t a JOIN ... WHERE w), the rows of t that the join keeps. Other text stays.</summary>
+        private static string DeleteFrom(string s)
+        {
+            var m = Regex.Match(s, @"^(\s*)DELETE\s+(?:FROM\s+)?(\w+)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?(\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s.*)$", I | RegexOptions.Singleline);
+            if (!m.Success) return s;
+            string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table;
+            if (!m.Groups[2].Value.Equals(alias, StringComparison.OrdinalIgnoreCase) && !m.Groups[2].Value.Equals(table, StringComparison.OrdinalIgnoreCase)) return s;
+            return $"{m.Groups[1].Value}DELETE FROM {table} WHERE ID IN (SELECT {alias}.ID FROM {table}" + (m.Groups[4].Success ? " AS " + alias : "") + $"{m.Groups[5].Value})";
+        }
+
+        /// <summary>One statement UPDATE x SET ... FROM t [[AS] a] [LEFT] JOIN ... [WHERE w] whose x is t or a (its first FROM table,
+        /// joined as T-SQL joins it): SQLite's UPDATE t AS tsql_upd SET ... FROM t AS a ... WHERE tsql_upd.ID = a.ID AND (w), the
+        /// target being that row of the join (t without an alias is named tsql_src there). Other text stays.</summary>
+        private static string UpdateFromJoined(string body, string s)
+        {
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?\s+((?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*)$", I | RegexOptions.Singleline);
+            if (!m.Success || m.Groups[1].Value.Equals("tsql_upd", StringComparison.OrdinalIgnoreCase)) return s;
+            string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table, rest = m.Groups[5].Value, set = m.Groups[2].Value;
+            if (!m.Groups[1].Value.Equals(alias, StringComparison.OrdinalIgnoreCase)) return s;
+            string where = null;
+            var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+            if (w.Success && w.Groups[1].Value.Count(c => c == '(') == w.Groups[1].Value.Count(c => c == ')')) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
+            string src = alias;
+            if (!m.Groups[4].Success)
+            {
+                src = "tsql_src";
+                var own = new Regex(@"(?<![\w.])" + Regex.Escape(table) + @"\s*\.", I);
+                set = own.Replace(set, src + ".");
+                rest = own.Replace(rest, src + ".");
+                if (where != null) where = own.Replace(where, src + ".");
+            }
+            return $"UPDATE {table} AS tsql_upd SET {set} FROM {table} AS {src} {rest} WHERE tsql_upd.ID = {src}.ID" + (where != null ? $" AND ({where})" : "");
         }
 
         /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's
@@ -195,8 +249,9 @@ namespace Microsoft.Data.SqlClient
             return m.Groups[1].Value + m.Groups[3].Value + " RETURNING " + Regex.Replace(m.Groups[2].Value, @"INSERTED\s*\.\s*", "", I);
         }
 
-        /// <summary>Table variables: DECLARE @t TABLE (columns) is a temp table of the connection (tsql_tv_t), made afresh; UPDATE x
-        /// SET ... OUTPUT INSERTED.c INTO @t WHERE w keeps in it the keys of the rows it changes (taken before the update).</summary>
+        /// <summary>Table variables: DECLARE @t TABLE (columns) is a temp table of the connection (tsql_tv_t), made afresh; INSERT INTO x
+        /// ... OUTPUT INSERTED.c INTO @t VALUES (...) keeps in it the new row's c; UPDATE x SET ... OUTPUT INSERTED.c INTO @t WHERE w
+        /// keeps in it the keys of the rows it changes (taken before the update).</summary>
         private static string TableVariables(string s)
         {
             var names = new List<string>();
@@ -206,6 +261,10 @@ namespace Microsoft.Data.SqlClient
                 return "DROP TABLE IF EXISTS temp.tsql_tv_" + m.Groups[1].Value + "; CREATE TEMP TABLE tsql_tv_" + m.Groups[1].Value + " " + m.Groups[2].Value + "; ";
             }, I);
             if (names.Count == 0) return s;
+            // INSERT INTO x [(cols)] OUTPUT INSERTED.c INTO @t VALUES (...): the row inserted, then its c kept in @t.
+            s = Regex.Replace(s, @"\bINSERT\s+INTO\s+([\w""]+)(\s*\([^()]*\))?\s*OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+(VALUES\s*\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
+                "INSERT INTO " + m.Groups[1].Value + m.Groups[2].Value + " " + m.Groups[5].Value + "; INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value
+                + " FROM " + m.Groups[1].Value + " WHERE rowid = last_insert_rowid(); ", I);
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
                 "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
                 + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);

@@ -1,0 +1,225 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 23: invoices (028 F_Rech), opened as the main window's invoice nodes open them (C_Main_TreeView), on rows the
+''' tests make, on a fresh stand-in database.
+''' </summary>
+Public Class RechJobsTests
+    Inherits FreshDatabaseTest
+
+    Public Sub New()
+        MyBase.New("rech-jobs-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Return o.GetType().GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    ''' <summary>Runs pSteps on the first shown form of type T (a dialog the job opens), then closes it.</summary>
+    Private Shared Function OnDialog(Of T As Form)(pSteps As Action(Of T), failures As List(Of Exception)) As Timer
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pSteps(d)
+                                Catch ex As Exception
+                                    failures.Add(ex)
+                                    d.Dispose() ' an edit left open would keep it from closing
+                                    Exit Sub
+                                End Try
+                                d.Close()
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    ''' <summary>An invoice of the customer category KUNDE that the user may write, opened with the node's Bearbeiten.</summary>
+    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, N'RE-1', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                               If f.Visible Then f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in a dialog; messages: " & Messages(), failures(0))
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_GoodsPosition_Saved_TheTotalsAndTaxComputed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        ' A surcharge of 2 % on the sum, over the invoice's selected timber (none here).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ABSCHLAG_TYP (ID, KURZ, LANG, IST_PROZENT, MENGE_AUS, IST_SELEKTION) VALUES (1, 'ZUS', 'Zuschlag', 1, 'SUMME', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_ABSCHLAG (ID_RECH_KOPF, LINE, ID_T_ABSCHLAG_TYP, BEZEICHNUNG, WERT) VALUES (1, 1, 1, N'Zuschlag', 2)")
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                    Sub(w)
+                        ' A position typed by hand: not picked from the goods catalogue.
+                        M(w, "bciWarenkatalog").Checked = False
+                        Click(w, "bbiNeu")
+                        M(w, "uctBezeichnung").Value = "Forstpflanzen"
+                        M(w, "ucnMenge").Value = "10"
+                        M(w, "ucnEinhpreisNetto").Value = "12"
+                        M(w, "uchMwst").ValueID = "1"
+                        M(w, "uchEinheit").ValueID = "1"
+                        Click(w, "bbiSpeichern")
+                        Click(w, "bbiAbbrechen")
+                    End Sub, failures)
+                    Click(f, "bbiArtPos")
+                End Using
+            End Sub)
+        ' 10 x 12 net at 20 %: the position, the tax row and the header's totals, as C_Rech.MakeTaxes wrote them.
+        Assert.Equal("Forstpflanzen|10|12", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|24|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("120|120|144", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+        ' The surcharge line: 2 % of the sum 120 (its timber selection, a batch on the invoice's timber, kept none).
+        Dim z = DorlaVex.C_Data.Table("SELECT PREIS, PREIS_GRUND FROM RECH_ABSCHLAG WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal(2.4D, CDec(z("PREIS")))
+        Assert.Equal(120D, CDec(z("PREIS_GRUND")))
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_GoodsPosition_WithoutUnit_IsRefusedWithItsMessage()
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                    Sub(w)
+                        M(w, "bciWarenkatalog").Checked = False
+                        Click(w, "bbiNeu")
+                        M(w, "uctBezeichnung").Value = "Forstpflanzen"
+                        M(w, "ucnMenge").Value = "10"
+                        M(w, "ucnEinhpreisNetto").Value = "12"
+                        Click(w, "bbiSpeichern")
+                        Assert.Contains("FE-GL-49", Messages())
+                        Click(w, "bbiAbbrechen")
+                    End Sub, failures)
+                    Click(f, "bbiArtPos")
+                End Using
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN").Rows.Count)
+    End Sub
+
+    ''' <summary>A new receipt from the BELEGE node's Neu (numbers typed by hand), pSteps run on it once shown.</summary>
+    Private Sub InNewReceipt(pSteps As Action(Of Global.ObneZo.F_Belege))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, MANUELL, STANDART) VALUES (N'BELEG', 1, 1)")
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "BELEGE", 0)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Belege_New_Saved_TheReceiptIsStored()
+        InNewReceipt(
+            Sub(f)
+                M(f, "uctNummer").Value = "B-1"
+                M(f, "ucnRechnungsBetrag").Value = "80"
+                M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                M(f, "uctZahlungsGrund").Value = "Motorsägenkette"
+                Click(f, "bbiSpeichern")
+                ' Reloaded from the stored header (midetor_BELEGE_KOPF_SEL), its number locked.
+                Assert.Equal("Motorsägenkette", M(f, "uctZahlungsGrund").Value)
+                Assert.True(M(f, "uctNummer").ValueLock)
+            End Sub)
+        Assert.Equal("B-1|1|80|Motorsägenkette|1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, BELEGART, CAST(RECHNUNG_BETRAG AS FLOAT), ZAHLUNGSGRUND, ID_ACL FROM BELEGE_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Belege_New_WithoutAmount_IsRefusedWithItsMessage()
+        InNewReceipt(
+            Sub(f)
+                M(f, "uctNummer").Value = "B-1"
+                M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BELEGE_KOPF").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_Angebot_GoodsPosition_Saved_TheSumsAndTaxComputed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'A-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
+        Dim failures As New List(Of Exception)
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                                       Sub(w)
+                                           M(w, "bciWarenkatalog").Checked = False
+                                           Click(w, "bbiNeu")
+                                           M(w, "uctBezeichnung").Value = "Wertastung"
+                                           M(w, "ucnMenge").Value = "4"
+                                           M(w, "ucnEinhpreisNetto").Value = "30"
+                                           M(w, "uchMwst").ValueID = "1"
+                                           M(w, "uchEinheit").ValueID = "1"
+                                           Click(w, "bbiSpeichern")
+                                       End Sub, failures)
+                                       Click(f, "bbiArtPos")
+                                   End Using
+                               Catch ex As Exception
+                                   failures.Add(ex)
+                               End Try
+                               f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in the offer; messages: " & Messages(), failures(0))
+        ' 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
+        Assert.Equal("120|120|132", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM ANGEBOT_KOPF WHERE ID = 1").Rows(0).ItemArray))
+        Assert.Equal("1|12|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM ANGEBOT_MWST").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+End Class
