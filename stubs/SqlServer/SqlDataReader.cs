@@ -64,7 +64,7 @@ namespace Microsoft.Data.SqlClient
         // integers for its INTEGER (identity) columns and for expressions: those read as Int32 here, a declared BIGINT stays Int64.
         private bool Narrow(int ordinal) =>
             _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
-        // SQL Server reads CAST(... AS bit) [AS] name as bit (Boolean); SQLite gives an integer: such columns read as Boolean here.
+        // SQL Server reads CAST(... AS bit) [AS] name (and ISNULL of a bit column) as bit (Boolean); SQLite gives an integer: such columns read as Boolean here.
         private HashSet<string> _bits;
         private bool IsBit(int ordinal)
         {
@@ -73,6 +73,15 @@ namespace Microsoft.Data.SqlClient
                 _bits = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
                 foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bCAST\s*\((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!))\s+AS\s+bit\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
                     _bits.Add(m.Groups[1].Value);
+                // ISNULL(table.column, 0) [AS] name has the column's type: a BIT column reads as bit.
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bIFNULL\s*\(\s*(\w+)\.(\w+)\s*,\s*[01]\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                    using (var q = _cmd.Connection.CreateCommand())
+                    {
+                        q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) = 'BIT'";
+                        q.Parameters.AddWithValue("@t", m.Groups[1].Value);
+                        q.Parameters.AddWithValue("@c", m.Groups[2].Value);
+                        if (q.ExecuteScalar() != null) _bits.Add(m.Groups[3].Value);
+                    }
             }
             return _bits.Count > 0 && _r.GetFieldType(ordinal) == typeof(long) && _bits.Contains(_r.GetName(ordinal));
         }

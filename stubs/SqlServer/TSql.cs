@@ -177,6 +177,7 @@ namespace Microsoft.Data.SqlClient
         private static string TempTables(string s, List<string> lits)
         {
             if (s.IndexOf('#') < 0) return s;
+            if (Regex.IsMatch(s, @"\bCREATE\s+TABLE\s+#", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
             // OBJECT_ID('tempdb..#x'): whether the connection has that temp table (1 or NULL).
             s = Regex.Replace(s, "\\bOBJECT_ID\\s*\\(\\s*\u0001(\\d+)\u0002\\s*\\)", m =>
             {
@@ -188,6 +189,40 @@ namespace Microsoft.Data.SqlClient
             // SELECT cols INTO #x FROM ...: CREATE TEMP TABLE #x AS SELECT cols FROM ...
             s = Regex.Replace(s, @"(^|;)(\s*)SELECT\b((?:(?!;|\bINSERT\b|\bSELECT\b).)*?)\bINTO\s+(#+\w+)", "$1$2CREATE TEMP TABLE $4 AS SELECT$3", I | RegexOptions.Singleline);
             return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");
+        }
+
+        /// <summary>A script of plain statements that T-SQL runs one after another without ';' (CREATE TABLE #x (...) INSERT INTO #x
+        /// ... SELECT ... DROP TABLE #x): ';' before each statement's first word at the top level; a SELECT after UNION/ALL/EXCEPT/
+        /// INTERSECT or AS, and an INSERT's own SELECT, go on the statement.</summary>
+        private static string StatementBreaks(string s)
+        {
+            var at = new List<int>();
+            int depth = 0;
+            string stmt = "", prev = "";
+            bool insertBody = false;
+            foreach (Match m in Regex.Matches(s, @"[();]|\b[A-Za-z_]\w*\b"))
+            {
+                string w = m.Value.ToUpperInvariant();
+                if (w == "(") depth++;
+                else if (w == ")") depth--;
+                else if (depth == 0 && w == ";") stmt = "";
+                else if (depth == 0)
+                {
+                    bool starts = w == "INSERT" || w == "DROP" || w == "CREATE" || w == "DELETE" || w == "UPDATE"
+                        || (w == "SELECT" && !(prev == "UNION" || prev == "ALL" || prev == "EXCEPT" || prev == "INTERSECT" || prev == "AS" || (stmt == "INSERT" && !insertBody)));
+                    if (w == "SELECT" && stmt == "INSERT" && !insertBody) insertBody = true;
+                    if (w == "VALUES" && stmt == "INSERT") insertBody = true;
+                    if (starts)
+                    {
+                        if (stmt != "") at.Add(m.Index);
+                        stmt = w;
+                        insertBody = false;
+                    }
+                }
+                prev = w;
+            }
+            for (int i = at.Count - 1; i >= 0; i--) s = s.Insert(at[i], "; ");
+            return s;
         }
 
         /// <summary>STUFF((SELECT [DISTINCT] 'sep' + expr FROM ... FOR XML PATH(''), TYPE).value(...), 1, n, ''): sep + item for

@@ -47,6 +47,8 @@ namespace DevExpress.XtraEditors
             public CheckedListBoxItemList(CheckedListBoxControl owner) : base(owner) { }
             /// <summary>Adds an item checked or not; a list box item is always enabled, so enabled is not kept.</summary>
             public int Add(object item, CheckState check, bool enabled) { return Add(item, check); }
+            /// <summary>Adds a CheckedListBoxItem of the value, checked or not.</summary>
+            public new int Add(object value, bool isChecked) { return base.Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, isChecked), isChecked); }
             /// <summary>Adds a CheckedListBoxItem of the value and its text, checked or not.</summary>
             public int Add(object value, string description, CheckState check, bool enabled) { return Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, description, check), check); }
             /// <summary>The CheckedListBoxItem of this value (null if none).</summary>

@@ -12,16 +12,24 @@ namespace DevExpress.XtraSplashScreen
         /// <summary>The splash form shown now, if any.</summary>
         public static Form DefaultSplashForm { get; protected set; }
         public static void CloseForm() { CloseForm(true); }
+        /// <summary>How many ShowForm calls came while the splash form was shown (it stays; as many CloseForm calls end them first).</summary>
+        private static int nested;
         public static void CloseForm(bool throwExceptionIfAlreadyClosed)
         {
-            var f = DefaultSplashForm;
-            if (f == null)
+            if (nested > 0) { nested--; return; }
+            if (DefaultSplashForm == null)
             {
                 if (throwExceptionIfAlreadyClosed) throw new InvalidOperationException("Splash Form is not displayed");
                 return;
             }
+            CloseShown();
+        }
+        /// <summary>Closes the splash form shown now (the nested calls stay open).</summary>
+        private static void CloseShown()
+        {
+            var f = DefaultSplashForm;
             DefaultSplashForm = null;
-            if (!f.IsDisposed) f.Close();
+            if (f != null && !f.IsDisposed) f.Close();
         }
         /// <summary>The manager of the default wait form while one is shown, else null.</summary>
         public static SplashScreenManager Default { get; private set; }
@@ -30,7 +38,7 @@ namespace DevExpress.XtraSplashScreen
         /// <summary>Shows a plain wait form with the caption and description (defaults when null).</summary>
         public static void ShowDefaultWaitForm(string caption, string description)
         {
-            CloseForm(false);
+            CloseShown();
             var f = new Form { Text = caption ?? "Please Wait", FormBorderStyle = FormBorderStyle.FixedDialog, ControlBox = false, ShowInTaskbar = false,
                                StartPosition = FormStartPosition.CenterScreen, Size = new Size(260, 90), TopMost = true };
             f.Controls.Add(new Label { Text = description ?? "Loading ...", Dock = DockStyle.Fill, TextAlign = ContentAlignment.MiddleCenter });
@@ -46,6 +54,7 @@ namespace DevExpress.XtraSplashScreen
         public static void ShowForm(Form parentForm, Type type, bool useFadeIn, bool useFadeOut, bool throwExceptionIfAlreadyOpened)
         {
             if (DefaultSplashForm != null && throwExceptionIfAlreadyOpened) throw new InvalidOperationException("Splash Form has already been displayed");
+            if (DefaultSplashForm != null && !DefaultSplashForm.IsDisposed) { nested++; return; }
             CloseForm(false);
             var f = (Form)Activator.CreateInstance(type);
             f.TopMost = true;
@@ -63,7 +72,7 @@ namespace DevExpress.XtraSplashScreen
 
         public static void CloseDefaultWaitForm()
         {
-            CloseForm(false);
+            CloseShown();
             Default = null;
         }
 

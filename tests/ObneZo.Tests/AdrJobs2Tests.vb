@@ -1,0 +1,169 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Address jobs (issue 21) from the main window's address nodes, on a fresh stand-in database.
+''' </summary>
+Public Class AdrJobs2Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-adrjobs2-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+        ' A customer category with its number range, and the nation a new address takes.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, ADR_NUMMER_VON, ADR_NUMMER_BIS, LDNR) VALUES (N'KU', N'Kunde', N'KUNDE', N'1000', N'1999', 1), (N'LI', N'Lieferant', N'LIEF', N'2000', N'2999', 2)")
+        ' The administrator's rights on the category nodes, as the rights form gives them when a category is made.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ADR_KUNDE', 1, 1), (N'ADR_LIEF', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ADR_KUNDE', 1, 1), (1, N'ADR_LIEF', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, STANDART, UNZULASSIG) VALUES ('D', 'Deutschland', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAEHRUNG (KURZ, LANG, STANDART, LDNR) VALUES ('EUR', 'Euro', 1, 1)")
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        Field(Of DevExpress.XtraBars.BarButtonItem)(o, n).PerformClick()
+    End Sub
+
+    ''' <summary>pOpen runs in a shown main window; pStep on the address window once it is shown, which is then closed.</summary>
+    Private Function InAddress(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of CalneRio.F_Adresse)) As Exception
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of CalneRio.F_Adresse)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pStep(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                               main.Close()
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                Try
+                    pOpen(main)
+                    t.Start()
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                    main.Close()
+                End Try
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    ''' <summary>The page's tab control (F_Adresse's tab of that name, loaded).</summary>
+    Private Shared Function Tab(f As CalneRio.F_Adresse, pPage As String) As Object
+        Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+        xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, pPage)
+        Return xtc.SelectedTabPage.Controls(0)
+    End Function
+
+    <Fact>
+    Public Sub NewAddress_FromTheCategoryNode_SavedWithContactBankAndCategory()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME) VALUES (N'9001', N'MEIER', N'Meier', N'Karl')")
+        Dim forester As Integer = CInt(DorlaVex.C_Data.Table("SELECT ID FROM ADR").Rows(0)(0))
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Neu(m, "ADR_KUNDE", 0),
+            Sub(f)
+                Dim adr = Tab(f, "xtpAdresse")
+                Dim xtcAdr = Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr")
+                Dim uc1 = xtcAdr.SelectedTabPage.Controls(0)
+                Field(Of Object)(uc1, "uctName").Value = "Fichte"
+                Field(Of Object)(uc1, "uctVorName").Value = "Anna"
+                Field(Of Object)(uc1, "uctKurzbezeichnung").Value = "FI"
+                ' Pages 1 to 3 of the address tab, each saved; the form goes on to the bank tab.
+                For Each page In {"xtpAdresse1", "xtpAdresse2", "xtpAdresse3"}
+                    Assert.Equal(page, xtcAdr.SelectedTabPage.Name)
+                    Click(adr, "bbiSpeichern")
+                    Dim shown = Messages()
+                    Assert.True(shown = "", page & ": " & shown)
+                Next
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                Assert.Equal("xtpBank", xtc.SelectedTabPage.Name)
+                ' The bank tab is in edit mode for the new address's account.
+                Dim bank = xtc.SelectedTabPage.Controls(0)
+                Field(Of Object)(bank, "uctIBAN").Value = "DE02120300000000202051"
+                Field(Of Object)(bank, "uctKontoinhaber").Value = "Anna Fichte"
+                Field(Of Object)(bank, "ucdBankDatVon").Value = New Date(2026, 1, 1)
+                Click(bank, "bbiSpeichern")
+                Dim shownBank = Messages()
+                Assert.True(shownBank = "", "bank: " & shownBank)
+                ' A contact: the forester's address, with his function.
+                Dim ansprech = Tab(f, "xtpAnsprech")
+                Click(ansprech, "bbiNeu")
+                Field(Of Object)(ansprech, "uchAdrAnspP").ValueFillByID(CStr(forester))
+                Field(Of Object)(ansprech, "uctFunktion").Value = "Revierförster"
+                Click(ansprech, "bbiSpeichern")
+                Dim shownAnsprech = Messages()
+                Assert.True(shownAnsprech = "", "contacts: " & shownAnsprech)
+                ' The supplier category ticked besides the customer one of the node.
+                Dim kat = Tab(f, "xtpKategorie")
+                Click(kat, "bbiBearbeiten")
+                Dim clbc = Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(kat, "clbcKategorie")
+                clbc.SetItemChecked(1, True)
+                Click(kat, "bbiSpeichern")
+                Dim shownKat = Messages()
+                Assert.True(shownKat = "", "categories: " & shownKat)
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim a = DorlaVex.C_Data.Table("SELECT ID, NAME, NUMMER FROM ADR WHERE ID <> " & forester).Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Fichte", a("NAME").ToString)
+        Assert.Equal("1001", a("NUMMER").ToString)
+        Assert.Equal("Revierförster", DorlaVex.C_Data.Table("SELECT FUNKTION FROM ADR_ANSPRECH WHERE ID_ADR_ANSPP = " & forester & " AND ID_ADR = " & a("ID").ToString).Rows.Cast(Of DataRow).Single()(0).ToString)
+        Assert.Equal("KUNDE,LIEF", String.Join(",", DorlaVex.C_Data.Table("SELECT T.TYP FROM ADR_KAT K INNER JOIN T_KAT_ADRESS T ON T.ID = K.ID_T_KAT_ADRESS WHERE K.ID_ADR = " & a("ID").ToString & " ORDER BY T.TYP").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Equal("DE02120300000000202051|Anna Fichte", String.Join(";", DorlaVex.C_Data.Table("SELECT IBAN || '|' || KONTOINHABER FROM ADR_BANK WHERE ID_ADR = " & a("ID").ToString).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub NewAddress_ItsLastCategoryUnticked_IsRefused()
+        Dim refused As String = ""
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Neu(m, "ADR_KUNDE", 0),
+            Sub(f)
+                Dim adr = Tab(f, "xtpAdresse")
+                Dim uc1 = Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr").SelectedTabPage.Controls(0)
+                Field(Of Object)(uc1, "uctName").Value = "Tanne"
+                Field(Of Object)(uc1, "uctKurzbezeichnung").Value = "TA"
+                For i = 1 To 3
+                    Click(adr, "bbiSpeichern")
+                Next
+                Click(Tab(f, "xtpBank"), "bbiAbbrechen")
+                Messages()
+                ' The user takes the customer category away and saves: an address keeps at least one.
+                Dim kat = Tab(f, "xtpKategorie")
+                Click(kat, "bbiBearbeiten")
+                Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(kat, "clbcKategorie").SetItemChecked(0, False)
+                Click(kat, "bbiSpeichern")
+                refused = Messages()
+                Click(kat, "bbiAbbrechen")
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-AD-09", refused)
+        Assert.Equal("KUNDE", DorlaVex.C_Data.Table("SELECT T.TYP FROM ADR_KAT K INNER JOIN T_KAT_ADRESS T ON T.ID = K.ID_T_KAT_ADRESS").Rows.Cast(Of DataRow).Single()(0).ToString)
+    End Sub
+
+End Class
