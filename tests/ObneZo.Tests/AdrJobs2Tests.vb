@@ -166,4 +166,26 @@ Public Class AdrJobs2Tests
         Assert.Equal("KUNDE", DorlaVex.C_Data.Table("SELECT T.TYP FROM ADR_KAT K INNER JOIN T_KAT_ADRESS T ON T.ID = K.ID_T_KAT_ADRESS").Rows.Cast(Of DataRow).Single()(0).ToString)
     End Sub
 
+    <Fact>
+    Public Sub Address_ChangedFromItsNode_ThenDeletedFromIt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim adr = Tab(f, "xtpAdresse")
+                Click(adr, "bbiBearbeiten")
+                Field(Of Object)(Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr").SelectedTabPage.Controls(0), "uctName").Value = "Tanne"
+                Click(adr, "bbiSpeichern")
+                Dim shown = Messages()
+                Assert.True(shown = "", shown)
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("Tanne", DorlaVex.C_Data.Table("SELECT NAME FROM ADR WHERE ID = 1").Rows(0)(0).ToString)
+        ' The node's delete: asked, locked, deleted.
+        Using main As New Form()
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(main, "ADR_KUNDE", "1"), Messages())
+        End Using
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
 End Class
