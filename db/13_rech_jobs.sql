@@ -98,13 +98,7 @@ CREATE TABLE RECH_HOLZ_COLUMN_NAMES (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, 
 GO
 ALTER TABLE RECH_HOLZ ADD BEZEICHNUNG NVARCHAR(255) NULL
 GO
--- The currency's name, order, lock and price caption (C_Rech.setPreisColumnCaptions, the currency pickers).
-ALTER TABLE T_WAEHRUNG ADD LANG NVARCHAR(255) NULL
-GO
-ALTER TABLE T_WAEHRUNG ADD LDNR INT NULL
-GO
-ALTER TABLE T_WAEHRUNG ADD UNZULASSIG BIT NOT NULL DEFAULT 0
-GO
+-- The currency's price caption (C_Rech.setPreisColumnCaptions; its name, order and lock are in 13_adr_jobs.sql).
 ALTER TABLE T_WAEHRUNG ADD PREIS_TEXT NVARCHAR(50) NULL
 GO
 -- The text blocks offered on invoices and offers (c_verm.SQL_ZustexfRTF).
