@@ -29,11 +29,16 @@ Public Class HabJobsTests
 
     ''' <summary>The main window's Neu on the timber node; pStep runs on the new list's F_Holz once it is shown.</summary>
     Private Function InNewHolz(ByVal pStep As Action(Of Global.ObneZo.F_Holz)) As Exception
+        Return InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0), pStep)
+    End Function
+
+    ''' <summary>pOpen runs in the main window as its node's action does; pStep runs on the form of type TF once it is shown.</summary>
+    Private Function InMain(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
         Dim failure As Exception = Nothing
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Holz)().FirstOrDefault()
+                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
                                If f Is Nothing OrElse Not f.Visible Then Exit Sub
                                t.Stop()
                                Try
@@ -48,7 +53,7 @@ Public Class HabJobsTests
             Sub()
                 Try
                     t.Start()
-                    Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0)
+                    pOpen(main)
                 Catch ex As Exception
                     failure = ex
                     main.Close()
@@ -204,6 +209,62 @@ Public Class HabJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.True(changed)
         Assert.Equal("12 12 12 8", String.Join(" ", DorlaVex.C_Data.Table("SELECT LAENGE FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
+    End Sub
+
+    <Fact>
+    Public Sub MoveLists_ToTheChosenOrganisationUnit_ButNotOneWithAnEntryInANotice()
+        For Each q In {"INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0) VALUES (N'NORD', N'2', N'Revier Nord', 0, 1)",
+                       "INSERT INTO TSP_USERS_ACL (ID_USERS, ID_ACL) VALUES (1, 2)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1), (N'Hieb 3', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2), (3)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER) VALUES (3, N'1')",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The user picks the unit Nord in the unit choice.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               If g Is Nothing OrElse Not g.Visible Then Exit Sub
+                               Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(g, "gvHelp")
+                               gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("ID").ToString = "2")
+                               Field(Of Button)(g, "bOK").PerformClick()
+                           End Sub
+        Dim shown As New List(Of String)
+        ObneZoMainWalkTests.Seats()
+        Try
+            t.Start()
+            Dim failures = ObneZoMainWalkTests.InMainWindow(
+                Function(f)
+                    ' The timber node of the main window; its lists selected and moved by the ribbon's item.
+                    Dim nbc = Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+                    For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
+                        Dim tl = TryCast(g.ControlContainer?.Controls.Cast(Of Control).FirstOrDefault(), DevExpress.XtraTreeList.TreeList)
+                        Dim n = tl?.FindNodes(Function(x) CStr(x.Tag) = "HAB").FirstOrDefault()
+                        If n Is Nothing Then Continue For
+                        nbc.ActiveGroup = g
+                        tl.FocusedNode = n
+                        Exit For
+                    Next
+                    Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                    For Each ids In {"1,2", "3"}
+                        gv.ClearSelection()
+                        For i = 0 To gv.DataRowCount - 1
+                            If ("," & ids & ",").Contains("," & gv.GetDataRow(i)("ID").ToString & ",") Then gv.SelectRow(i)
+                        Next
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiListeVerschieben").PerformClick()
+                        shown.Add(Messages())
+                    Next
+                    Return New List(Of String)
+                End Function)
+            Assert.Empty(failures)
+        Finally
+            t.Dispose()
+            GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        End Try
+        Assert.Contains("SI-HE-23", shown(0))
+        Assert.Contains("FE-HE-21", shown(1))
+        Assert.Equal("2 2 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_ACL FROM HAB_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
 End Class

@@ -33,7 +33,11 @@ Public Class ObneZoMainWalkTests
         Next
         Directory.CreateDirectory(Path.Combine(_dir, "PFAD_CIM_IMP"))
         LanviVo.C_Optionen.SetText("PFAD_CIM_IMP", Path.Combine(_dir, "PFAD_CIM_IMP"))
-        ' Behind the check: every module that the navigation asks for has seats, as a valid key gives them.
+        Seats()
+    End Sub
+
+    ''' <summary>Behind the check: every module that the navigation asks for has seats, as a valid key gives them.</summary>
+    Friend Shared Sub Seats()
         Dim seats As New DataTable
         For Each c In {"MODULE", "CAP", "ANZAHL", "MODULE_KEY", "MODULE_ID"}
             seats.Columns.Add(c)
@@ -53,7 +57,7 @@ Public Class ObneZoMainWalkTests
     End Sub
 
     ''' <summary>Opens the main window and runs pWalk on it once it is shown; what fails is returned, one line each.</summary>
-    Private Function InMainWindow(ByVal pWalk As Func(Of Global.ObneZo.F_Main_Ribb, List(Of String))) As List(Of String)
+    Friend Shared Function InMainWindow(ByVal pWalk As Func(Of Global.ObneZo.F_Main_Ribb, List(Of String))) As List(Of String)
         Dim failures As New List(Of String)
         Dim f As New Global.ObneZo.F_Main_Ribb()
         AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
