@@ -34,12 +34,13 @@ Public Class HabJobsTests
 
     ''' <summary>pOpen runs in the main window as its node's action does; pStep runs on the form of type TF once it is shown.</summary>
     Private Function InMain(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
-        Dim failure As Exception = Nothing
+        Dim failure As Exception = Nothing, opened As Boolean
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
-                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               ' A modeless form is done with its Shown (which may pump messages) once the opening call returned.
+                               If f Is Nothing OrElse Not f.Visible OrElse Not (opened OrElse f.Modal) Then Exit Sub
                                t.Stop()
                                Try
                                    pStep(f)
@@ -54,6 +55,7 @@ Public Class HabJobsTests
                 Try
                     t.Start()
                     pOpen(main)
+                    opened = True
                 Catch ex As Exception
                     failure = ex
                     main.Close()
@@ -265,6 +267,31 @@ Public Class HabJobsTests
         Assert.Contains("SI-HE-23", shown(0))
         Assert.Contains("FE-HE-21", shown(1))
         Assert.Equal("2 2 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_ACL FROM HAB_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub LotPreset_RefusedWithoutLotNumber_ThenSaved()
+        MasterRows()
+        ' The main window's Neu on the lot presets: without a lot number refused; then lot L7 for the grade from 5 to 15 m.
+        Dim refused As String = "", before As Integer = -1
+        Dim failure = InMain(Of Global.ObneZo.F_Losvorgabe)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "LOSVORGABE", 0),
+            Sub(f)
+                Dim save = Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSpeichern")
+                ' Shown, the form has begun a new preset.
+                Field(Of Object)(f, "uchHolzsorte").ValueFillByID("1")
+                save.PerformClick()
+                refused = Messages()
+                before = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM LOS_VORGABE").Rows(0)(0))
+                Type(Field(Of Object)(f, "uctLos"), "L7")
+                Type(Field(Of Object)(f, "ucnLaengeVon"), "5")
+                Type(Field(Of Object)(f, "ucnLaengeBis"), "15")
+                save.PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Equal(0, before)
+        Assert.Equal("L7 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT LOSNR, ID_T_HOLZSORTE, ORDNUNG FROM LOS_VORGABE").Rows(0).ItemArray))
     End Sub
 
 End Class
