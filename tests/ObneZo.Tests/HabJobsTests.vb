@@ -294,4 +294,96 @@ Public Class HabJobsTests
         Assert.Equal("L7 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT LOSNR, ID_T_HOLZSORTE, ORDNUNG FROM LOS_VORGABE").Rows(0).ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub SerialChangeOfNotices_LockedOnesRefused_ThenReleased_AndGivenTheChosenForwarder()
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        For Each q In {"INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, UNZULASSIG) VALUES (N'SPED', N'SPED', N'Spedition Nord', 0)",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL, DATUM_GESPERRT) VALUES (N'BM-1', 1, '2026-01-05'), (N'BM-2', 1, '2026-01-05'), (N'BM-3', 1, '2026-01-05')"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The notices 1 and 3 ticked: the forwarder is refused while they are locked; released, they take the one chosen.
+        Dim shown As New List(Of String), stepDone As Boolean, failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim x = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_SerienAnderung)().FirstOrDefault()
+                               If x Is Nothing OrElse Not x.Visible OrElse stepDone Then Exit Sub
+                               stepDone = True
+                               Try
+                                   Dim tick As Action = Sub()
+                                                            For Each r As DataRow In CType(Field(Of DevExpress.XtraGrid.GridControl)(x, "gcMain").DataSource, DataTable).Rows
+                                                                r("AUSWAHL") = CInt(r("ID")) <> 2
+                                                            Next
+                                                        End Sub
+                                   tick()
+                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiFrachter").PerformClick()
+                                   shown.Add(Messages())
+                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiGesperrtReset").PerformClick()
+                                   tick()
+                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiFrachter").PerformClick()
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               x.Close()
+                           End Sub
+        ' The address search, opened while the first timer's step runs: the user picks the forwarder.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim x = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault()
+                                  If x Is Nothing OrElse Not x.Visible Then Exit Sub
+                                  Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(x, "gvAdresse").SelectRow(0)
+                                  Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiAuswahl").PerformClick()
+                              End Sub
+        t.Start()
+        pick.Start()
+        Dim changed As Boolean
+        ' As the main window's serial item opens it on the notices' node.
+        Using f As New Global.ObneZo.F_BM_SerienAnderung()
+            changed = f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1,2,3")
+        End Using
+        t.Dispose()
+        pick.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-BM-07", shown(0))
+        Assert.True(changed)
+        Assert.Equal("1 0| 1|1 0", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_TRANS, CASE WHEN DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub EldatExport_OfTheSelectedNotice_WritesItsFileWithItsPiles()
+        For Each q In {"INSERT INTO ADR (KURZ, NAME, ORT, UNZULASSIG) VALUES (N'KU', N'Säge Süd', N'Ulm', 0)",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-7', 1, 1)",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'Hieb 1')",
+                       "INSERT INTO POLTER (NUMMER) VALUES (N'P-1'), (N'P-2')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE) VALUES (1, N'1', 1, 3, 12.5), (1, N'2', 2, 2, 8)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1), (2, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim tempBefore = LanviVo.C_SharedData.WindowsTempPath, failure As Exception = Nothing
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar ' no export folder set: the file goes there
+        Try
+            ' The serial change of the notices (as the main window opens it): the notice ticked, its ELDAT export.
+            Using f As New Global.ObneZo.F_BM_SerienAnderung()
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        Try
+                            Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAlle").PerformClick()
+                            Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiExportEldat").PerformClick()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        f.Close()
+                    End Sub))
+                f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1")
+            End Using
+        Finally
+            LanviVo.C_SharedData.WindowsTempPath = tempBefore
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("IN-G1-11", Messages())
+        Dim text = File.ReadAllText(Directory.GetFiles(_dir, "BM_OBNEZO_BM-7_*.eldat").Single())
+        For Each s In {"""P-1""", """P-2""", """Hieb 1""", "Säge Süd"}
+            Assert.Contains(s, text)
+        Next
+    End Sub
+
 End Class
