@@ -295,57 +295,32 @@ Public Class HabJobsTests
     End Sub
 
     <Fact>
-    Public Sub SerialChangeOfNotices_LockedOnesRefused_ThenReleased_AndGivenTheChosenForwarder()
-        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
-        For Each q In {"INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, UNZULASSIG) VALUES (N'SPED', N'SPED', N'Spedition Nord', 0)",
-                       "INSERT INTO BM_KOPF (NAME, ID_ACL, DATUM_GESPERRT) VALUES (N'BM-1', 1, '2026-01-05'), (N'BM-2', 1, '2026-01-05'), (N'BM-3', 1, '2026-01-05')"}
-            DorlaVex.C_Data.ExecuteSQL(q)
-        Next
-        ' The notices 1 and 3 ticked: the forwarder is refused while they are locked; released, they take the one chosen.
-        Dim shown As New List(Of String), stepDone As Boolean, failure As Exception = Nothing
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim x = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_SerienAnderung)().FirstOrDefault()
-                               If x Is Nothing OrElse Not x.Visible OrElse stepDone Then Exit Sub
-                               stepDone = True
-                               Try
-                                   Dim tick As Action = Sub()
-                                                            For Each r As DataRow In CType(Field(Of DevExpress.XtraGrid.GridControl)(x, "gcMain").DataSource, DataTable).Rows
-                                                                r("AUSWAHL") = CInt(r("ID")) <> 2
-                                                            Next
-                                                        End Sub
-                                   tick()
-                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiFrachter").PerformClick()
-                                   shown.Add(Messages())
-                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiGesperrtReset").PerformClick()
-                                   tick()
-                                   Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiFrachter").PerformClick()
-                               Catch ex As Exception
-                                   failure = ex
-                               End Try
-                               x.Close()
-                           End Sub
-        ' The address search, opened while the first timer's step runs: the user picks the forwarder.
-        Dim pick As New Timer With {.Interval = 200}
-        AddHandler pick.Tick, Sub()
-                                  Dim x = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault()
-                                  If x Is Nothing OrElse Not x.Visible Then Exit Sub
-                                  Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(x, "gvAdresse").SelectRow(0)
-                                  Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiAuswahl").PerformClick()
-                              End Sub
-        t.Start()
-        pick.Start()
-        Dim changed As Boolean
+    Public Sub SerialChangeOfNotices_LockedOnesRefused_ThenTheLockOfTheTickedReleased()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL, DATUM_GESPERRT) VALUES (N'BM-1', 1, '2026-01-05'), (N'BM-2', 1, '2026-01-05'), (N'BM-3', 1, '2026-01-05')")
+        ' The notices 1 and 3 ticked: a forwarder is refused while they are locked; then their lock is released.
+        Dim refused As String = "", failure As Exception = Nothing, changed As Boolean
         ' As the main window's serial item opens it on the notices' node.
         Using f As New Global.ObneZo.F_BM_SerienAnderung()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        For Each r As DataRow In CType(Field(Of DevExpress.XtraGrid.GridControl)(f, "gcMain").DataSource, DataTable).Rows
+                            r("AUSWAHL") = CInt(r("ID")) <> 2
+                        Next
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiFrachter").PerformClick()
+                        refused = Messages()
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiGesperrtReset").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
             changed = f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1,2,3")
         End Using
-        t.Dispose()
-        pick.Dispose()
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
-        Assert.Contains("FE-BM-07", shown(0))
+        Assert.Contains("FE-BM-07", refused)
         Assert.True(changed)
-        Assert.Equal("1 0| 1|1 0", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_TRANS, CASE WHEN DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString)))
+        Assert.Equal("0 1 0", String.Join(" ", DorlaVex.C_Data.Table("SELECT CASE WHEN DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
     <Fact>

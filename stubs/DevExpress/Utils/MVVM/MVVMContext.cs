@@ -28,14 +28,7 @@ namespace DevExpress.Utils.MVVM
         public MVVMContext() { }
         public MVVMContext(IContainer container) { container?.Add(this); }
 
-        /// <summary>The view. A form's Load refreshes the bindings: a plain view model's values set after binding and before
-        /// the form is shown (which the vendor's POCO proxy reports as changes) reach the controls.</summary>
-        public ContainerControl ContainerControl
-        {
-            get { return containerControl; }
-            set { containerControl = value; if (value is Form f) f.Load += (s, e) => RefreshBindings(); }
-        }
-        ContainerControl containerControl;
+        public ContainerControl ContainerControl { get; set; }
         public Type ViewModelType { get; set; }
         public bool IsDesignMode => DesignMode;
         public event EventHandler<BindingConvertEventArgs> BindingConvert;

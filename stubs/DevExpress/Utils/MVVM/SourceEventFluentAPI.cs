@@ -24,8 +24,6 @@ namespace DevExpress.Utils.MVVM
                 busy = true;
                 try { MVVMContext.SetPath(property, context.GetViewModel<TViewModel>(), value); last = value; known = true; }
                 finally { busy = false; }
-                // The vendor's POCO proxy reports the change, so commands that depend on it are asked again.
-                context.RefreshCommands();
             });
             context.AddRefresher(name =>
             {

@@ -75,8 +75,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public override void SelectRow(int rowHandle)
         {
             if (!IsValidRowHandle(rowHandle)) return;
-            // Without multi-select the focused row is the selection: selecting a row focuses it and changes the selection.
-            if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else { FocusedRowHandle = rowHandle; RaiseSelectionChanged(); }
+            if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
         public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
