@@ -29,12 +29,18 @@ Public Class HabJobsTests
 
     ''' <summary>The main window's Neu on the timber node; pStep runs on the new list's F_Holz once it is shown.</summary>
     Private Function InNewHolz(ByVal pStep As Action(Of Global.ObneZo.F_Holz)) As Exception
-        Dim failure As Exception = Nothing
+        Return InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0), pStep)
+    End Function
+
+    ''' <summary>pOpen runs in the main window as its node's action does; pStep runs on the form of type TF once it is shown.</summary>
+    Private Function InMain(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
+        Dim failure As Exception = Nothing, opened As Boolean
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Holz)().FirstOrDefault()
-                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
+                               ' A modeless form is done with its Shown (which may pump messages) once the opening call returned.
+                               If f Is Nothing OrElse Not f.Visible OrElse Not (opened OrElse f.Modal) Then Exit Sub
                                t.Stop()
                                Try
                                    pStep(f)
@@ -48,7 +54,8 @@ Public Class HabJobsTests
             Sub()
                 Try
                     t.Start()
-                    Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0)
+                    pOpen(main)
+                    opened = True
                 Catch ex As Exception
                     failure = ex
                     main.Close()
@@ -204,6 +211,154 @@ Public Class HabJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.True(changed)
         Assert.Equal("12 12 12 8", String.Join(" ", DorlaVex.C_Data.Table("SELECT LAENGE FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0.##"))))
+    End Sub
+
+    <Fact>
+    Public Sub MoveLists_ToTheChosenOrganisationUnit_ButNotOneWithAnEntryInANotice()
+        For Each q In {"INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0) VALUES (N'NORD', N'2', N'Revier Nord', 0, 1)",
+                       "INSERT INTO TSP_USERS_ACL (ID_USERS, ID_ACL) VALUES (1, 2)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1), (N'Hieb 3', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2), (3)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER) VALUES (3, N'1')",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The user picks the unit Nord in the unit choice.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               If g Is Nothing OrElse Not g.Visible Then Exit Sub
+                               Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(g, "gvHelp")
+                               gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("ID").ToString = "2")
+                               Field(Of Button)(g, "bOK").PerformClick()
+                           End Sub
+        Dim shown As New List(Of String)
+        MainWindowTest.Seats()
+        Try
+            t.Start()
+            Dim failures = MainWindowTest.InMainWindow(
+                Function(f)
+                    ' The timber node of the main window; its lists selected and moved by the ribbon's item.
+                    Dim nbc = Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+                    For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
+                        Dim tl = TryCast(g.ControlContainer?.Controls.Cast(Of Control).FirstOrDefault(), DevExpress.XtraTreeList.TreeList)
+                        Dim n = tl?.FindNodes(Function(x) CStr(x.Tag) = "HAB").FirstOrDefault()
+                        If n Is Nothing Then Continue For
+                        nbc.ActiveGroup = g
+                        tl.FocusedNode = n
+                        Exit For
+                    Next
+                    Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                    For Each ids In {"1,2", "3"}
+                        gv.ClearSelection()
+                        For i = 0 To gv.DataRowCount - 1
+                            If ("," & ids & ",").Contains("," & gv.GetDataRow(i)("ID").ToString & ",") Then gv.SelectRow(i)
+                        Next
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiListeVerschieben").PerformClick()
+                        shown.Add(Messages())
+                    Next
+                    Return New List(Of String)
+                End Function)
+            Assert.Empty(failures)
+        Finally
+            t.Dispose()
+            GetType(LanviVo.C_SharedData).GetField("_LizenzTable", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
+        End Try
+        Assert.Contains("SI-HE-23", shown(0))
+        Assert.Contains("FE-HE-21", shown(1))
+        Assert.Equal("2 2 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_ACL FROM HAB_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub LotPreset_RefusedWithoutLotNumber_ThenSaved()
+        MasterRows()
+        ' The main window's Neu on the lot presets: without a lot number refused; then lot L7 for the grade from 5 to 15 m.
+        Dim refused As String = "", before As Integer = -1
+        Dim failure = InMain(Of Global.ObneZo.F_Losvorgabe)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "LOSVORGABE", 0),
+            Sub(f)
+                Dim save = Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSpeichern")
+                ' Shown, the form has begun a new preset.
+                Field(Of Object)(f, "uchHolzsorte").ValueFillByID("1")
+                save.PerformClick()
+                refused = Messages()
+                before = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM LOS_VORGABE").Rows(0)(0))
+                Type(Field(Of Object)(f, "uctLos"), "L7")
+                Type(Field(Of Object)(f, "ucnLaengeVon"), "5")
+                Type(Field(Of Object)(f, "ucnLaengeBis"), "15")
+                save.PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Equal(0, before)
+        Assert.Equal("L7 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT LOSNR, ID_T_HOLZSORTE, ORDNUNG FROM LOS_VORGABE").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub SerialChangeOfNotices_LockedOnesRefused_ThenTheLockOfTheTickedReleased()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL, DATUM_GESPERRT) VALUES (N'BM-1', 1, '2026-01-05'), (N'BM-2', 1, '2026-01-05'), (N'BM-3', 1, '2026-01-05')")
+        ' The notices 1 and 3 ticked: a forwarder is refused while they are locked; then their lock is released.
+        Dim refused As String = "", failure As Exception = Nothing, changed As Boolean
+        ' As the main window's serial item opens it on the notices' node.
+        Using f As New Global.ObneZo.F_BM_SerienAnderung()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        For Each r As DataRow In CType(Field(Of DevExpress.XtraGrid.GridControl)(f, "gcMain").DataSource, DataTable).Rows
+                            r("AUSWAHL") = CInt(r("ID")) <> 2
+                        Next
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiFrachter").PerformClick()
+                        refused = Messages()
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiGesperrtReset").PerformClick()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            changed = f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1,2,3")
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-BM-07", refused)
+        Assert.True(changed)
+        Assert.Equal("0 1 0", String.Join(" ", DorlaVex.C_Data.Table("SELECT CASE WHEN DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub EldatExport_OfTheSelectedNotice_WritesItsFileWithItsPiles()
+        For Each q In {"INSERT INTO ADR (KURZ, NAME, ORT, UNZULASSIG) VALUES (N'KU', N'Säge Süd', N'Ulm', 0)",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-7', 1, 1)",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'Hieb 1')",
+                       "INSERT INTO POLTER (NUMMER) VALUES (N'P-1'), (N'P-2')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE) VALUES (1, N'1', 1, 3, 12.5), (1, N'2', 2, 2, 8)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1), (2, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim tempBefore = LanviVo.C_SharedData.WindowsTempPath, failure As Exception = Nothing
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar ' no export folder set: the file goes there
+        Try
+            ' The serial change of the notices (as the main window opens it): the notice ticked, its ELDAT export.
+            Using f As New Global.ObneZo.F_BM_SerienAnderung()
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        Try
+                            Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAlle").PerformClick()
+                            Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiExportEldat").PerformClick()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        f.Close()
+                    End Sub))
+                f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1")
+            End Using
+        Finally
+            LanviVo.C_SharedData.WindowsTempPath = tempBefore
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("IN-G1-11", Messages())
+        Dim text = File.ReadAllText(Directory.GetFiles(_dir, "BM_OBNEZO_BM-7_*.eldat").Single())
+        For Each s In {"""P-1""", """P-2""", """Hieb 1""", "Säge Süd"}
+            Assert.Contains(s, text)
+        Next
     End Sub
 
 End Class
