@@ -81,10 +81,19 @@ Public Class ObneZoMainWalkTests
 
     Public Sub New()
         MyBase.New("obnezo-walk-")
+        LanviVo.C_SharedData.PathPrintTemp = _dir ' the print folder (AppMgr sets it from the option AUSDRUCK_TEMP)
     End Sub
 
-    ''' <summary>Runs pStep; what it throws or the messages it shows is a failure of pWhat.</summary>
-    Private Sub Try_(ByVal pWhat As String, ByVal pStep As Action, ByVal pFailures As List(Of String))
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.PathPrintTemp = ""
+        MyBase.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Runs pStep; what it throws or the messages it shows is a failure of pWhat. With pAnswers, a message of the program's own
+    ''' (one with its message id: nothing selected, a question, a licence) is its answer, not a failure.
+    ''' </summary>
+    Private Sub Try_(ByVal pWhat As String, ByVal pStep As Action, ByVal pFailures As List(Of String), Optional ByVal pAnswers As Boolean = False)
         Messages()
         Try
             pStep()
@@ -94,8 +103,33 @@ Public Class ObneZoMainWalkTests
             pFailures.Add(pWhat & ": " & inner.Message.Replace(Environment.NewLine, " ").Replace(vbLf, " ") & " @ " & inner.StackTrace.Split(CChar(vbLf)).FirstOrDefault(Function(l) Not l.Contains(" DevExpress.") AndAlso Not l.Contains(" System.") AndAlso Not l.Contains(" Microsoft.") AndAlso Not l.Contains(" Mono.")))
         End Try
         Dim shown As String = Messages()
+        If pAnswers AndAlso Text.RegularExpressions.Regex.IsMatch(shown, "\b[A-Z]{2}-[A-Z0-9]{2}-\d+\b") AndAlso Not shown.Contains("SQL") Then Return
         If shown <> "" Then pFailures.Add(pWhat & ": " & shown.Replace(Environment.NewLine, " | "))
     End Sub
+
+    ''' <summary>Every node of every navigation group, with a step that focuses it (its group made active first).</summary>
+    Private Function NodesOf(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pFailures As List(Of String)) As List(Of Tuple(Of String, Action))
+        Dim result As New List(Of Tuple(Of String, Action))
+        Dim nbc = DirectCast(GetType(Global.ObneZo.F_Main_Ribb).GetProperty("nbc", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraNavBar.NavBarControl)
+        For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).ToList
+            Try_(g.Tag & " (group)", Sub() nbc.ActiveGroup = g, pFailures)
+            If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
+            Dim tl = TryCast(g.ControlContainer.Controls(0), DevExpress.XtraTreeList.TreeList)
+            If tl Is Nothing Then Continue For
+            Dim add As Action(Of DevExpress.XtraTreeList.Nodes.TreeListNodes) = Nothing
+            add = Sub(ns)
+                      For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In ns
+                          result.Add(Tuple.Create(CStr(g.Tag & "/" & n.Tag), New Action(Sub()
+                                                                                      If nbc.ActiveGroup IsNot g Then nbc.ActiveGroup = g
+                                                                                      tl.FocusedNode = n
+                                                                                  End Sub)))
+                          add(n.Nodes)
+                      Next
+                  End Sub
+            add(tl.Nodes)
+        Next
+        Return result
+    End Function
 
     <Fact>
     Public Sub EveryNodeOfEveryGroup_FillsTheGridWithoutAnError()
@@ -103,28 +137,106 @@ Public Class ObneZoMainWalkTests
         Dim failures = InMainWindow(
             Function(f)
                 Dim l As New List(Of String)
-                Dim nbc = DirectCast(GetType(Global.ObneZo.F_Main_Ribb).GetProperty("nbc", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraNavBar.NavBarControl)
-                For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).ToList
-                    Try_(g.Tag & " (group)", Sub() nbc.ActiveGroup = g, l)
-                    If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
-                    Dim tl = TryCast(g.ControlContainer.Controls(0), DevExpress.XtraTreeList.TreeList)
-                    If tl Is Nothing Then Continue For
-                    Dim all As New List(Of DevExpress.XtraTreeList.Nodes.TreeListNode)
-                    Dim add As Action(Of DevExpress.XtraTreeList.Nodes.TreeListNodes) = Nothing
-                    add = Sub(ns)
-                              For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In ns
-                                  all.Add(n) : add(n.Nodes)
-                              Next
-                          End Sub
-                    add(tl.Nodes)
-                    For Each n In all
-                        nodes.Add(g.Tag & "/" & n.Tag)
-                        Try_(g.Tag & "/" & n.Tag, Sub() tl.FocusedNode = n, l)
-                    Next
+                For Each n In NodesOf(f, l)
+                    nodes.Add(n.Item1)
+                    Try_(n.Item1, n.Item2, l)
                 Next
                 Return l
             End Function)
         Assert.True(nodes.Count > 20, "nodes walked: " & String.Join(", ", nodes))
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+    End Sub
+
+    ''' <summary>
+    ''' The items the ribbon shows now: visible and enabled, and in a shown page group (of a shown page) or in the menu of a
+    ''' shown item there; an item in no page group (status bar, toolbar) always.
+    ''' </summary>
+    Private Shared Function ShownItems(ByVal f As Global.ObneZo.F_Main_Ribb) As HashSet(Of DevExpress.XtraBars.BarItem)
+        Dim inGroups As New HashSet(Of DevExpress.XtraBars.BarItem), shown As New HashSet(Of DevExpress.XtraBars.BarItem)
+        Dim expand As Action(Of IEnumerable(Of DevExpress.XtraBars.BarItem), HashSet(Of DevExpress.XtraBars.BarItem)) = Nothing
+        expand = Sub(links, into)
+                     For Each it In links.Where(Function(x) x IsNot Nothing AndAlso into.Add(x) AndAlso (into Is inGroups OrElse x.Visible)).ToList
+                         Dim box = TryCast(it, DevExpress.XtraBars.BarCustomContainerItem)
+                         If box IsNot Nothing Then expand(box.ItemLinks.Concat(box.LinksPersistInfo.Select(Function(p) p.Item)), into)
+                         Dim menu = TryCast(it, DevExpress.XtraBars.BarButtonItem)?.DropDownControl
+                         If menu IsNot Nothing Then expand(menu.ItemLinks, into)
+                     Next
+                 End Sub
+        For Each g In GetType(Global.ObneZo.F_Main_Ribb).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(fi) TryCast(fi.GetValue(f), DevExpress.XtraBars.Ribbon.RibbonPageGroup)).Where(Function(x) x IsNot Nothing)
+            expand(g.ItemLinks, inGroups)
+            If g.Visible AndAlso (g.Page Is Nothing OrElse g.Page.Visible) Then expand(g.ItemLinks, shown)
+        Next
+        Dim all = GetType(Global.ObneZo.F_Main_Ribb).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(fi) TryCast(fi.GetValue(f), DevExpress.XtraBars.BarItem)).Where(Function(x) x IsNot Nothing)
+        Return New HashSet(Of DevExpress.XtraBars.BarItem)(all.Where(Function(x) x.Visible AndAlso x.Enabled AndAlso (shown.Contains(x) OrElse Not inGroups.Contains(x))))
+    End Function
+
+    ''' <summary>Items whose job does not run yet, with what stops it (the README names them); they are clicked, their failures not counted.</summary>
+    Private Shared ReadOnly Pending As New Dictionary(Of String, String) From {
+        {"bbiExportToPDF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToHTML", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToMHT", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToXLS", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToXLSX", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToRTF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToText", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiBearbeitenQuick", "017 F_AdresseDM's quick edit: its data module's tables are not filled"},
+        {"bbiNews", "the news (C5): wfp_NEWS_USER_SEL and F_NewsEdit are missing"},
+        {"bbiWebBenutzer", "web and app users (issue 21 A7): WEB_USERS lacks its columns"},
+        {"bbiSelSerienAnder", "the addresses' serial change F_ADR_Anderung (issue 21 A1): wfp_T_KAT_ADRESS_SEL missing"},
+        {"bbiEinlesen", "the recorder's import node with no file listed reads the file ""-1"" (issue 25 I7 reads a listed file)"},
+        {"bbiTAAssistantAusWB", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiTAAssistantAusRech", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiTAAssistantAusBM", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiTAAssistantAusDC", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiTAPlanAusWB", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiTAPlanAusRech", "transport assistant and planning (issue 24 L4) not done"},
+        {"bbiLfsAbgleich", "reconciling delivery notes (issue 24 L6) not done"},
+        {"bbiCIMAbgleich", "CIM reconciliation (issue 24 L11) not done"},
+        {"bbiCIMAbgleichLfs", "CIM reconciliation (issue 24 L11) not done"}}
+
+    ''' <summary>
+    ''' Every item of the ribbon (and so of the grid's menu, which repeats the ribbon's groups), clicked once on the first node
+    ''' that shows it, the address node first with a row of it focused: each opens its form, runs its action or answers with its
+    ''' message (nothing selected, a question, a licence), with no error. A dialog it opens is cancelled, a form disposed again
+    ''' (its own closing checks are its job's tests'). Left out: the item that ends the program, and the HTML preview's switch
+    ''' (the address preview reads the members' fee tables, ADR_BEITRAEGE and others, not in db/; once on, it stays on for the
+    ''' items after it).
+    ''' </summary>
+    <Fact>
+    Public Sub EveryRibbonItem_OnItsNode_OpensItsFormOrRunsItsAction()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'HUBER', N'Huber', N'Freiburg')")
+        Dim clicked As New List(Of String)
+        Dim failures = InMainWindow(
+            Function(f)
+                Dim l As New List(Of String)
+                Dim closeOthers = Sub()
+                                      For Each o In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot f AndAlso x.Visible AndAlso x.GetType.Name <> "WaitForm" AndAlso x.GetType IsNot GetType(Form)).ToList
+                                          If o.Modal Then o.DialogResult = DialogResult.Cancel Else o.Dispose()
+                                      Next
+                                  End Sub
+                Dim closer As New Timer With {.Interval = 500}
+                AddHandler closer.Tick, Sub() closeOthers()
+                closer.Start()
+                Dim items = GetType(Global.ObneZo.F_Main_Ribb).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                    Where(Function(fi) GetType(DevExpress.XtraBars.BarItem).IsAssignableFrom(fi.FieldType) AndAlso fi.Name <> "_bbiClose" AndAlso fi.Name <> "_bciHtmlPreview").
+                    Select(Function(fi) Tuple.Create(fi.Name.TrimStart("_"c), DirectCast(fi.GetValue(f), DevExpress.XtraBars.BarItem))).Where(Function(t) t.Item2 IsNot Nothing).ToList
+                For Each n In NodesOf(f, New List(Of String)).OrderBy(Function(t) If(t.Item1.Contains("/ADR_"), 0, 1))
+                    Try_(n.Item1, n.Item2, New List(Of String)) ' the nodes themselves: EveryNodeOfEveryGroup_FillsTheGridWithoutAnError
+                    Dim shown = ShownItems(f)
+                    For Each it In items.Where(Function(t) shown.Contains(t.Item2) AndAlso Not clicked.Contains(t.Item1)).ToList
+                        clicked.Add(it.Item1)
+                        Dim itemFailures As New List(Of String)
+                        Try_(n.Item1 & " " & it.Item1, Sub() it.Item2.PerformClick(), itemFailures, True)
+                        closeOthers()
+                        If Not Pending.ContainsKey(it.Item1) Then l.AddRange(itemFailures)
+                    Next
+                Next
+                closer.Stop()
+                Return l
+            End Function)
+        Assert.True(clicked.Count > 100, "items clicked: " & String.Join(", ", clicked))
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
     End Sub
 
