@@ -52,6 +52,9 @@ Public MustInherit Class FreshDatabaseTest
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
+        ' Each test is a fresh start of the program: windows that earlier tests left in the window list don't count
+        ' against its cap of open windows.
+        CalbeTra.c_mdi.alMDI.Clear()
     End Sub
 
     ''' <summary>The messages shown since the last call (the message log, emptied).</summary>
