@@ -51,10 +51,10 @@ Partial Public Class F_Adr_Suchen
                     Case Else
                         If TypSQL.StartsWith("ADR_JALVEVIA_") Then
 
-                            ' Drops the 8-character prefix and the last 5 characters, so
-                            ' "ADR_JALVEVIA_12_HELP" (15 chars) yields "12". The "0" prefix turns an
+                            ' Drops the 13-character prefix and the last 5 characters, so
+                            ' "ADR_JALVEVIA_12_HELP" (20 chars) yields "12". The "0" prefix turns an
                             ' empty middle into 0.
-                            Dim pJalveviaId As Integer = "0" & Mid(TypSQL, 9, TypSQL.Length - 13)
+                            Dim pJalveviaId As Integer = "0" & Mid(TypSQL, 14, TypSQL.Length - 18)
                             Dim pKatList As List(Of String) = Split(tmpTable.Rows(intRowACT).Item("JALVEVIA_ADR_KAT_IDS").ToString(), ",").ToList
                             ' Every row is listed in this mode, but it is checked only when its
                             ' comma-separated JALVEVIA list contains this id.

@@ -79,12 +79,12 @@ Public Class C_Gen_ADR
                 ElseIf pNodeTag.Contains("IS_LIEFR") Then
                     whereString = "T_KAT_ADRESS.IST_LIEFERANT = 1"
                 ElseIf pNodeTag.StartsWith("ADR_JALVEVIA_") Then
-                    ' The id sits between the 8-character prefix "ADR_JALVEVIA_" and the 5-character
-                    ' "_HELP", so its length is Length - 13. Example: "ADR_JALVEVIA_12_HELP" (15 chars)
-                    ' gives Mid(tag, 9, 2) = "12", then "012", then 12. The leading "0" makes an
+                    ' The id sits between the 13-character prefix "ADR_JALVEVIA_" and the 5-character
+                    ' "_HELP", so its length is Length - 18. Example: "ADR_JALVEVIA_12_HELP" (20 chars)
+                    ' gives Mid(tag, 14, 2) = "12", then "012", then 12. The leading "0" makes an
                     ' empty id yield 0 instead of failing CInt. A non-numeric id still throws
                     ' InvalidCastException.
-                    Dim idTadrFhpadresstyp As Integer = CInt("0" & Mid(pNodeTag, 9, pNodeTag.Length - 12 - 1))
+                    Dim idTadrFhpadresstyp As Integer = CInt("0" & Mid(pNodeTag, 14, pNodeTag.Length - 13 - 5))
                     Dim addString As String = ""
                     ' For type 9 the OR is placed inside the subquery WHERE. Addresses with
                     ' IST_LOGISTIKKOORDINATOR = 1 are then included whatever their category links;

@@ -114,6 +114,8 @@ namespace Microsoft.Data.SqlClient
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
+            s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STStartPoint\(\)\.ST(X|Y)\b", "tsql_geo_coord($1,'$3')", I);
+            s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STEndPoint\(\)\.ST(X|Y)\b", "tsql_geo_endcoord($1,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.ST(X|Y)\b", "tsql_geo_coord($1,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STSrid\b", "tsql_geo_srid($1)", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STAs(Text|Binary)\s*\(\s*\)", "tsql_geo_wkt($1)", I);

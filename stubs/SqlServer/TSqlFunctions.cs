@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoEndCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -265,6 +265,18 @@ namespace Microsoft.Data.SqlClient
                 var n = WktNumbers(Wkt(a[0]) ?? "");
                 if (n.Length < 2) return DBNull.Value;
                 return string.Equals(Text(a[1]), "X", StringComparison.OrdinalIgnoreCase) ? n[0] : n[1];
+            }
+        }
+
+        /// <summary>tsql_geo_endcoord(wkt, 'X'|'Y'): the last point's X or Y (STEndPoint of a line).</summary>
+        [SqliteFunction(Name = "tsql_geo_endcoord", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class GeoEndCoord : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                var n = WktNumbers(Wkt(a[0]) ?? "");
+                if (n.Length < 2) return DBNull.Value;
+                return string.Equals(Text(a[1]), "X", StringComparison.OrdinalIgnoreCase) ? n[n.Length - 2] : n[n.Length - 1];
             }
         }
 

@@ -232,4 +232,53 @@ Public Class LogistikJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BEREITSMELDUNG").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub TransportOrder_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("TRANSPORT", "TA-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL (KURZ, LANG) VALUES (N'LKW', N'Lastwagen')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        InNode(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsTA")
+                M(uc, "ucnMenge").Value = "25"
+                M(uc, "ucdAbfuhrVon").Value = "01.03.2026"
+                M(uc, "ucdAbfuhrBis").Value = "05.03.2026"
+                For Each p In {"uchME:fm", "uchTransportmittel:LKW", "uchACLOrg:ORG"}
+                    M(uc, p.Split(":"c)(0)).ValueID = "1"
+                    M(uc, p.Split(":"c)(0)).Value = p.Split(":"c)(1)
+                Next
+                For Each a In {"uchKunde", "uchLogistikoordinator", "uchLieferant", "uchLieferadresse", "uchTransporteur"}
+                    M(uc, a).ValueID = "1"
+                    M(uc, a).Value = "10"
+                Next
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, MENGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("TA-001", r("NUMMER").ToString)
+        Assert.Equal(25D, CDec(r("MENGE")))
+        ' Its exchange record (a new order: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_TRANSPORT_ORDER N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_TRANSPORTAUFTRAG = " & r("ID").ToString).Rows(0)(0).ToString)
+        InNode(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsTA"), "ucnMenge").Value = "28"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(28D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM TRANSPORTAUFTRAG").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub TransportOrder_WithoutItsQuantity_IsRefusedWithItsMessage()
+        NumberFormat("TRANSPORT", "TA-XXX")
+        InNode(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF", 0,
+            Sub(f)
+                M(M(f, "ucControlsTA"), "ucdAbfuhrVon").Value = "01.03.2026"
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-49", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM TRANSPORTAUFTRAG").Rows.Count)
+    End Sub
+
 End Class
