@@ -281,4 +281,50 @@ Public Class LogistikJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM TRANSPORTAUFTRAG").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub DeliveryNote_New_SavedWithItsNumber_ThenChanged()
+        NumberFormat("LIEFERSCHEIN", "LS-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        InNode(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsLSCH")
+                M(uc, "ucnMenge").Value = "18"
+                M(uc, "ucdErstelldatum").Value = "02.03.2026"
+                M(uc, "uchME").ValueID = "1"
+                M(uc, "uchME").Value = "fm"
+                For Each a In {"uchKunde", "uchLieferant"}
+                    M(uc, a).ValueID = "1"
+                    M(uc, a).Value = "10"
+                Next
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, MENGE, ID_ADR_KUNDE FROM LIEFERSCHEIN").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("LS-001", r("NUMMER").ToString)
+        Assert.Equal(18D, CDec(r("MENGE")))
+        Assert.Equal(1, CInt(r("ID_ADR_KUNDE")))
+        InNode(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsLSCH"), "ucnMenge").Value = "19"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(19D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM LIEFERSCHEIN").Rows(0)(0)))
+        ' The saved note's exchange record (its first: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_TRANSPORT_DELIVERY_NOTE N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_LIEFERSCHEIN = " & r("ID").ToString).Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryNote_WithoutItsCustomer_IsRefusedWithItsMessage()
+        NumberFormat("LIEFERSCHEIN", "LS-XXX")
+        InNode(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN", 0,
+            Sub(f)
+                M(M(f, "ucControlsLSCH"), "ucnMenge").Value = "18"
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-49", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM LIEFERSCHEIN").Rows.Count)
+    End Sub
+
 End Class
