@@ -327,4 +327,52 @@ Public Class LogistikJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM LIEFERSCHEIN").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub AcceptanceSlip_New_Saved_ThenChanged()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE) VALUES (N'BM-001', 50, 0)")
+        InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", 0,
+            Sub(f)
+                Dim uc = M(f, "ucControlsAN")
+                M(uc, "uctANNr").Value = "AN-7"
+                M(uc, "ucnMenge").Value = "22"
+                M(uc, "ucDatumAN").Value = "03.03.2026"
+                For Each p In {"uchME:fm", "uchBereitsmeldungNr:BM-001"}
+                    M(uc, p.Split(":"c)(0)).ValueID = "1"
+                    M(uc, p.Split(":"c)(0)).Value = p.Split(":"c)(1)
+                Next
+                For Each a In {"uchKunde", "uchLogistikoordinator", "uchLieferant", "uchLieferadresse"}
+                    M(uc, a).ValueID = "1"
+                    M(uc, a).Value = "10"
+                Next
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, NUMMER, MENGE, ID_BEREITSMELDUNG FROM ANNAHMESCHEIN").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("AN-7", r("NUMMER").ToString)
+        Assert.Equal(22D, CDec(r("MENGE")))
+        Assert.Equal(1, CInt(r("ID_BEREITSMELDUNG")))
+        InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", CInt(r("ID")),
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                M(M(f, "ucControlsAN"), "ucnMenge").Value = "24"
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(24D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM ANNAHMESCHEIN").Rows(0)(0)))
+        ' The saved slip's exchange record (its first: state 10) is written and linked back to it.
+        Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_ACCEPTANCE_NOTE N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_ANNAHMESCHEIN = " & r("ID").ToString).Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AcceptanceSlip_WithoutItsNumber_IsRefusedWithItsMessage()
+        InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", 0,
+            Sub(f)
+                M(M(f, "ucControlsAN"), "ucnMenge").Value = "22"
+                Click(f, "bbiSpeichern")
+                Assert.Contains("FE-GL-49", Messages())
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANNAHMESCHEIN").Rows.Count)
+    End Sub
+
 End Class
