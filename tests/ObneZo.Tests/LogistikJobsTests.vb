@@ -375,4 +375,24 @@ Public Class LogistikJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANNAHMESCHEIN").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub WoodReadyNotices_MovedToAnotherOrganisation_AsTheMainWindowsActionAsksWhich()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0) VALUES (N'NORD', N'2', N'Forstbetrieb Nord', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_USERS_ACL (ID_USERS, ID_ACL) VALUES (1, 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, ID_ACL_ORG, IST_VORLAGE) VALUES (N'BM-001', 1, 0), (N'BM-002', 1, 0), (N'BM-003', 1, 0)")
+        ' The organisation asked for: NORD.
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault()
+                                If box Is Nothing Then Exit Sub
+                                tm.Stop()
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 2
+                                box.DialogResult = DialogResult.OK
+                            End Sub
+        tm.Start()
+        Assert.True(Global.ObneZo.C_BririvoBereitstellung.ChangeACLorg("1,3"))
+        tm.Dispose()
+        Assert.Equal({"2", "1", "2"}, DorlaVex.C_Data.Table("SELECT ID_ACL_ORG FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
 End Class
