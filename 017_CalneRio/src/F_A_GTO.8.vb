@@ -400,8 +400,8 @@ Partial Public Class F_A_GTO
             Next i
 
             .ClearGrouping()
-            .Columns.ColumnByFieldName("Name").OptionsColumn.FixedWidth = True
-            .Columns.ColumnByFieldName("Name").OptionsColumn.AllowEdit = True
+            .Columns.ColumnByFieldName("NAME").OptionsColumn.FixedWidth = True
+            .Columns.ColumnByFieldName("NAME").OptionsColumn.AllowEdit = True
             gcFlache.ForceInitialize()
             .OptionsSelection.EnableAppearanceFocusedCell = False
         End With

@@ -137,7 +137,17 @@ namespace Microsoft.Data.SqlClient
                 s = Regex.Replace(s, @"\b(NON)?CLUSTERED\b", "", I);
                 // The filegroup the table is stored in (ON [PRIMARY]): SQLite has one file.
                 s = Regex.Replace(s, @"\)\s*ON\s+(\[PRIMARY\]|""PRIMARY""|PRIMARY)\s*;?\s*$", ")", I);
+                // A primary key's index in its filegroup (... (ID ASC) ON [PRIMARY])), and the primary key made again as a table
+                // constraint on the identity column that is SQLite's key already.
+                s = Regex.Replace(s, @"\)\s*ON\s+(""PRIMARY""|PRIMARY)(?=\s*\))", ")", I);
+                if (s.Contains("AUTOINCREMENT")) s = Regex.Replace(s, @",\s*CONSTRAINT\s+\w+\s+PRIMARY\s+KEY\s*\(\s*\w+(\s+(ASC|DESC))?\s*\)", "", I);
             }
+            // A foreign key added to a table (ALTER TABLE t WITH CHECK ADD CONSTRAINT f FOREIGN KEY (c) REFERENCES r (ID)) and its
+            // check switched on or off: SQLite adds no constraint to a table made, and keys are not enforced here.
+            s = Regex.Replace(s, @"\bALTER\s+TABLE\s+\w+\s+(WITH\s+(NO)?CHECK\s+)?ADD\s+CONSTRAINT\s+\w+\s+FOREIGN\s+KEY\s*\([^)]*\)\s*REFERENCES\s+\w+\s*\([^)]*\)", "", I);
+            s = Regex.Replace(s, @"\bALTER\s+TABLE\s+\w+\s+(NO)?CHECK\s+CONSTRAINT\s+\w+", "", I);
+            // NEWID(): a new GUID's text.
+            s = Regex.Replace(s, @"\bNEWID\s*\(\s*\)", "(lower(hex(randomblob(4)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(6))))", I);
             // A number run into the keyword after it (ID = 1GROUP BY ...): T-SQL reads them as two tokens, SQLite needs a space.
             s = Regex.Replace(s, @"(?<![\w.])(\d+(?:\.\d+)?)(?=(GROUP|ORDER|AND|OR|FROM|WHERE|UNION|HAVING)\b)", "$1 ", I);
             s = TableVariables(s);

@@ -374,4 +374,63 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
     End Sub
 
+    ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
+    ''' with one field of its own, a number (a column added).</summary>
+    Private Sub NewObjectType()
+        InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
+                                               Sub(f)
+                                                   M(f, "uctTableNameLogic").Value = "Hochstand"
+                                                   M(f, "uctTableNamePhysical").Value = "HOCHSTAND"
+                                                   Click(f, "bbiSpeichern")
+                                                   M(f, "xtcGeoTypObject").SelectedTabPage = M(f, "xtpField")
+                                                   GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("xtcGeoTypObject_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                                   Click(f, "bbiNeu")
+                                                   M(f, "uctFieldNameLogic").Value = "Hoehe"
+                                                   M(f, "uctFieldNamePhysical").Value = "HOEHE"
+                                                   M(f, "uctDataType").Value = "INT"
+                                                   Click(f, "bbiSpeichern")
+                                               End Sub)
+    End Sub
+
+    ''' <summary>The free object's field made for the type's field HOEHE (F_A_GTO.LoadControls).</summary>
+    Private Shared Function Hoehe(f As CalneRio.F_A_GTO) As ObraBex.ucNumber
+        Return DirectCast(M(f, "xsc"), Control).Controls.OfType(Of ObraBex.ucNumber)().Single(Function(c) c.Name = "ucnHOEHE")
+    End Function
+
+    <Fact>
+    Public Sub F_A_GTO_FreeObjectOfANewType_Saved_ThenChanged()
+        NewObjectType()
+        Dim shown = Messages()
+        Assert.True(shown = "", shown)
+        ' The type's node (FREIOBJEKTE_<its table>): Neu opens an empty object, Bearbeiten the saved one.
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 0),
+                                    Sub(f)
+                                        Hoehe(f).Value = "4"
+                                        Click(f, "bbiSpeichern")
+                                    End Sub)
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 1, False),
+                                    Sub(f)
+                                        Assert.Equal("4", Hoehe(f).Value)
+                                        Click(f, "bbiBearbeiten")
+                                        Hoehe(f).Value = "5"
+                                        Click(f, "bbiSpeichern")
+                                    End Sub)
+        shown = Messages()
+        Assert.True(shown = "", shown)
+        Assert.Equal("1|5|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, HOEHE, ID_USERS FROM GTO_HOCHSTAND").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_A_GEO_TYP_OBJECT_APhysicalNameWithADash_IsRefused()
+        InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
+                                               Sub(f)
+                                                   M(f, "uctTableNameLogic").Value = "Hochstand"
+                                                   M(f, "uctTableNamePhysical").Value = "HOCH-STAND"
+                                                   Click(f, "bbiSpeichern")
+                                                   Click(f, "bbiAbbrechen")
+                                               End Sub)
+        Assert.Contains("FE-GO-06", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GEO_TYP_OBJECT_TABLE").Rows.Count)
+    End Sub
+
 End Class
