@@ -30,7 +30,8 @@ Public Class C_Gen_GeoFreiObject
 
 
     ' Fix Spalten
-        If Not String.IsNullOrEmpty(nodeTag) Then
+        ' The group node FREIOBJEKTE names no type's table: no columns.
+        If Mid(nodeTag, 13) <> "" Then
             Dim lColText As StringsColumn = StringsColumn.Group("5260")
 
 

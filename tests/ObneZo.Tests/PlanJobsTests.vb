@@ -434,3 +434,56 @@ Public Class PlanJobsTests
     End Sub
 
 End Class
+
+''' <summary>Issue 25 P12 in the main window (behind the licence check): the free objects' group with 027's list generators.</summary>
+Public Class PlanJobsMainWindowTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("plan-jobs-main-")
+        ' 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process: the field takes this database's value).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, True)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, False)
+        MyBase.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FreeObjects_TheGroupNodeAndTheTypesNode_ListWithTheNewGenerator()
+        For Each s In {"INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL, LDNR) VALUES (N'Hochstand', N'GTO_HOCHSTAND', 1)",
+                       "INSERT INTO GEO_TYP_OBJECT_FIELD (ID_GEO_TYP_OBJECT_TABLE, FIELD_NAME_LOGIC, FIELD_NAME_PHYSICAL, DATA_TYPE, IST_SYSTEM) VALUES (1, N'Hoehe', N'HOEHE', N'INT', 0)",
+                       "CREATE TABLE GTO_HOCHSTAND (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_ACL INT NULL, ID_ACL_ORG INT NULL, HOEHE INT NULL)",
+                       "INSERT INTO GTO_HOCHSTAND (ID_ACL, HOEHE) VALUES (1, 4)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim listed As New List(Of String)
+        Dim failures = InMainWindow(
+            Function(f)
+                Dim l As New List(Of String)
+                Dim nbc = DirectCast(f.GetType().GetProperty("nbc", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraNavBar.NavBarControl)
+                For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
+                    Dim tl = If(g.ControlContainer Is Nothing, Nothing, g.ControlContainer.Controls.OfType(Of DevExpress.XtraTreeList.TreeList)().FirstOrDefault())
+                    Dim n = If(tl Is Nothing, Nothing, tl.FindNodes(Function(x) "FREIOBJEKTE".Equals(x.Tag)).FirstOrDefault())
+                    If n Is Nothing Then Continue For
+                    nbc.ActiveGroup = g
+                    For Each node In {n, n.Nodes(0)}
+                        tl.FocusedNode = node
+                        Application.DoEvents()
+                        Dim shown = Messages()
+                        If shown <> "" Then l.Add(node.Tag & ": " & shown)
+                    Next
+                    Dim gv = DirectCast(f.GetType().GetProperty("gvMain", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
+                    For i = 0 To gv.DataRowCount - 1
+                        listed.Add(gv.GetRowCellValue(i, "HOEHE").ToString)
+                    Next
+                Next
+                Return l
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal({"4"}, listed)
+    End Sub
+
+End Class

@@ -24,12 +24,13 @@ Public Class C_GenNew
         Dim xmpGen As JaldeRio.GenModule = JalreVik.C_Gen.getGeneratorByNodeTag(pNodeTag)
 
         ' With nothing chosen, FREIOBJEKTE falls back to all visible generator columns except ID
-        ' 0; any other node loads nothing.
+        ' 0; any other node, and the free objects' group node (no type's table: no columns), loads nothing.
         If lTotList.Count = 0 AndAlso JaldeRio.C_Gen_Typ.getGeneratorType(pNodeTag) = "FREIOBJEKTE" Then
             For Each col As JaldeRio.GenColumn In xmpGen.GetVisibleColumns(pNodeTag).Where(Function(w) w.ID <> 0)
                 lTotList.Add(col.ID)
             Next
-        ElseIf lTotList.Count = 0 Then
+        End If
+        If lTotList.Count = 0 Then
             ' An empty string tells the caller nothing was loaded, and the grid is left untouched.
             Return ""
         End If
