@@ -57,7 +57,8 @@ Partial Public Class F_Main_Ribb
       End If
     Next lpCount
 
-    If oValue <> "" Then
+    ' "-1" is the file list's placeholder row when no file is there (as bbiOffnen reads it): nothing selected.
+    If oValue <> "" AndAlso oValue <> "-1" Then
       ' IMPELDAT is accepted but starts no import.
       Select Case tlSelNodeKey()
         Case "IMPELDAT"

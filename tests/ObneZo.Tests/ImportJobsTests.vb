@@ -152,6 +152,18 @@ Public Class ImportJobsTests
     End Sub
 
     <Fact>
+    Public Sub STEHIMPAPR_NoFileListed_EinlesenAnswersNothingSelected()
+        InMainWindow(
+            Sub(f)
+                FocusNode(f, "STEHIMPAPR")
+                Messages()
+                ReadIn(f, "-1") ' the list's placeholder row, selected
+                Assert.Contains("FE-GL-01", Messages())
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub STEHIMPAPR_UnknownTreeSpecies_IsRefused_ThenEinlesenReadsTheFileIn()
         Dim file As String = StehFile("XX")
         InMainWindow(
