@@ -421,6 +421,20 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_A_GTO_AMandatoryFieldLeftEmpty_IsRefused()
+        Sql("INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL) VALUES (N'Hochstand', N'GTO_HOCHSTAND')",
+            "INSERT INTO GEO_TYP_OBJECT_FIELD (ID_GEO_TYP_OBJECT_TABLE, FIELD_NAME_LOGIC, FIELD_NAME_PHYSICAL, DATA_TYPE, PFLICHT, IST_SYSTEM) VALUES (1, N'Hoehe', N'HOEHE', N'INT', 1, 0)",
+            CalneRio.c_geo_typ_object.CreateSQLcommandNewTable("GTO_HOCHSTAND"), "ALTER TABLE GTO_HOCHSTAND ADD HOEHE INT NULL")
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 0),
+                                    Sub(f)
+                                        Click(f, "bbiSpeichern")
+                                        Click(f, "bbiAbbrechen")
+                                    End Sub)
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GTO_HOCHSTAND").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub F_A_GEO_TYP_OBJECT_APhysicalNameWithADash_IsRefused()
         InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
                                                Sub(f)
