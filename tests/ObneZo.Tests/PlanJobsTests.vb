@@ -374,4 +374,130 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
     End Sub
 
+    ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
+    ''' with one field of its own, a number (a column added).</summary>
+    Private Sub NewObjectType()
+        InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
+                                               Sub(f)
+                                                   M(f, "uctTableNameLogic").Value = "Hochstand"
+                                                   M(f, "uctTableNamePhysical").Value = "HOCHSTAND"
+                                                   Click(f, "bbiSpeichern")
+                                                   M(f, "xtcGeoTypObject").SelectedTabPage = M(f, "xtpField")
+                                                   GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("xtcGeoTypObject_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                                   Click(f, "bbiNeu")
+                                                   M(f, "uctFieldNameLogic").Value = "Hoehe"
+                                                   M(f, "uctFieldNamePhysical").Value = "HOEHE"
+                                                   M(f, "uctDataType").Value = "INT"
+                                                   Click(f, "bbiSpeichern")
+                                               End Sub)
+    End Sub
+
+    ''' <summary>The free object's field made for the type's field HOEHE (F_A_GTO.LoadControls).</summary>
+    Private Shared Function Hoehe(f As CalneRio.F_A_GTO) As ObraBex.ucNumber
+        Return DirectCast(M(f, "xsc"), Control).Controls.OfType(Of ObraBex.ucNumber)().Single(Function(c) c.Name = "ucnHOEHE")
+    End Function
+
+    <Fact>
+    Public Sub F_A_GTO_FreeObjectOfANewType_Saved_ThenChanged()
+        NewObjectType()
+        Dim shown = Messages()
+        Assert.True(shown = "", shown)
+        ' The type's node (FREIOBJEKTE_<its table>): Neu opens an empty object, Bearbeiten the saved one.
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 0),
+                                    Sub(f)
+                                        Hoehe(f).Value = "4"
+                                        Click(f, "bbiSpeichern")
+                                    End Sub)
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 1, False),
+                                    Sub(f)
+                                        Assert.Equal("4", Hoehe(f).Value)
+                                        Click(f, "bbiBearbeiten")
+                                        Hoehe(f).Value = "5"
+                                        Click(f, "bbiSpeichern")
+                                    End Sub)
+        shown = Messages()
+        Assert.True(shown = "", shown)
+        Assert.Equal("1|5|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, HOEHE, ID_USERS FROM GTO_HOCHSTAND").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_A_GTO_AMandatoryFieldLeftEmpty_IsRefused()
+        Sql("INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL) VALUES (N'Hochstand', N'GTO_HOCHSTAND')",
+            "INSERT INTO GEO_TYP_OBJECT_FIELD (ID_GEO_TYP_OBJECT_TABLE, FIELD_NAME_LOGIC, FIELD_NAME_PHYSICAL, DATA_TYPE, PFLICHT, IST_SYSTEM) VALUES (1, N'Hoehe', N'HOEHE', N'INT', 1, 0)",
+            CalneRio.c_geo_typ_object.CreateSQLcommandNewTable("GTO_HOCHSTAND"), "ALTER TABLE GTO_HOCHSTAND ADD HOEHE INT NULL")
+        InForm(Of CalneRio.F_A_GTO)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "FREIOBJEKTE_GTO_HOCHSTAND", 0),
+                                    Sub(f)
+                                        Click(f, "bbiSpeichern")
+                                        Click(f, "bbiAbbrechen")
+                                    End Sub)
+        Assert.Contains("FE-GL-49", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GTO_HOCHSTAND").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_A_GEO_TYP_OBJECT_APhysicalNameWithADash_IsRefused()
+        InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
+                                               Sub(f)
+                                                   M(f, "uctTableNameLogic").Value = "Hochstand"
+                                                   M(f, "uctTableNamePhysical").Value = "HOCH-STAND"
+                                                   Click(f, "bbiSpeichern")
+                                                   Click(f, "bbiAbbrechen")
+                                               End Sub)
+        Assert.Contains("FE-GO-06", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GEO_TYP_OBJECT_TABLE").Rows.Count)
+    End Sub
+
+End Class
+
+''' <summary>Issue 25 P12 in the main window (behind the licence check): the free objects' group with 027's list generators.</summary>
+Public Class PlanJobsMainWindowTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("plan-jobs-main-")
+        ' 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process: the field takes this database's value).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, True)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, False)
+        MyBase.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FreeObjects_TheGroupNodeAndTheTypesNode_ListWithTheNewGenerator()
+        For Each s In {"INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL, LDNR) VALUES (N'Hochstand', N'GTO_HOCHSTAND', 1)",
+                       "INSERT INTO GEO_TYP_OBJECT_FIELD (ID_GEO_TYP_OBJECT_TABLE, FIELD_NAME_LOGIC, FIELD_NAME_PHYSICAL, DATA_TYPE, IST_SYSTEM) VALUES (1, N'Hoehe', N'HOEHE', N'INT', 0)",
+                       "CREATE TABLE GTO_HOCHSTAND (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_ACL INT NULL, ID_ACL_ORG INT NULL, HOEHE INT NULL)",
+                       "INSERT INTO GTO_HOCHSTAND (ID_ACL, HOEHE) VALUES (1, 4)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim listed As New List(Of String)
+        Dim failures = InMainWindow(
+            Function(f)
+                Dim l As New List(Of String)
+                Dim nbc = DirectCast(f.GetType().GetProperty("nbc", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraNavBar.NavBarControl)
+                For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
+                    Dim tl = If(g.ControlContainer Is Nothing, Nothing, g.ControlContainer.Controls.OfType(Of DevExpress.XtraTreeList.TreeList)().FirstOrDefault())
+                    Dim n = If(tl Is Nothing, Nothing, tl.FindNodes(Function(x) "FREIOBJEKTE".Equals(x.Tag)).FirstOrDefault())
+                    If n Is Nothing Then Continue For
+                    nbc.ActiveGroup = g
+                    For Each node In {n, n.Nodes(0)}
+                        tl.FocusedNode = node
+                        Application.DoEvents()
+                        Dim shown = Messages()
+                        If shown <> "" Then l.Add(node.Tag & ": " & shown)
+                    Next
+                    Dim gv = DirectCast(f.GetType().GetProperty("gvMain", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
+                    For i = 0 To gv.DataRowCount - 1
+                        listed.Add(gv.GetRowCellValue(i, "HOEHE").ToString)
+                    Next
+                Next
+                Return l
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal({"4"}, listed)
+    End Sub
+
 End Class
