@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(CustTransportmittelGet), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -297,6 +297,13 @@ namespace Microsoft.Data.SqlClient
         /// <summary>cust_f_wfp_GetPolterToolTip(id, typ): a customer's own text for a pile's tooltip; a fresh database has none (NULL).</summary>
         [SqliteFunction(Name = "cust_f_wfp_GetPolterToolTip", Arguments = 2, FuncType = FunctionType.Scalar)]
         private sealed class CustPolterToolTip : SqliteFunction
+        {
+            public override object Invoke(object[] a) => DBNull.Value;
+        }
+
+        /// <summary>cust_f_midetor_TSP_TRANSPORTMITTEL_GET(nr): a customer's own waggon type for a waggon number; a fresh database has none (NULL).</summary>
+        [SqliteFunction(Name = "cust_f_midetor_TSP_TRANSPORTMITTEL_GET", Arguments = 1, FuncType = FunctionType.Scalar)]
+        private sealed class CustTransportmittelGet : SqliteFunction
         {
             public override object Invoke(object[] a) => DBNull.Value;
         }

@@ -52,7 +52,7 @@ Public Class ImportJobsTests
     End Function
 
     ''' <summary>Focuses the node with this tag in its group of the main window's navigation, as a click on it does.</summary>
-    Private Shared Sub FocusNode(f As Global.ObneZo.F_Main_Ribb, pTag As String)
+    Friend Shared Sub FocusNode(f As Global.ObneZo.F_Main_Ribb, pTag As String)
         Dim nbc = DirectCast(M(f, "nbc"), DevExpress.XtraNavBar.NavBarControl)
         For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
             nbc.ActiveGroup = g
@@ -78,7 +78,7 @@ Public Class ImportJobsTests
     End Sub
 
     ''' <summary>The rows the main window's grid lists for the focused node.</summary>
-    Private Shared Function Listed(f As Global.ObneZo.F_Main_Ribb, pColumn As String) As List(Of String)
+    Friend Shared Function Listed(f As Global.ObneZo.F_Main_Ribb, pColumn As String) As List(Of String)
         Dim gv = M(f, "gvMain")
         Dim l As New List(Of String)
         For i = 0 To gv.DataRowCount - 1

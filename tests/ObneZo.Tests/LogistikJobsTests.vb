@@ -35,14 +35,14 @@ Public Class LogistikJobsTests
         MyBase.Dispose()
     End Sub
 
-    Private Shared Function M(o As Object, n As String) As Object
+    Friend Shared Function M(o As Object, n As String) As Object
         Dim ty = o.GetType()
         Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         If p IsNot Nothing Then Return p.GetValue(o)
         Return ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
     End Function
 
-    Private Shared Sub Click(o As Object, n As String)
+    Friend Shared Sub Click(o As Object, n As String)
         CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
     End Sub
 

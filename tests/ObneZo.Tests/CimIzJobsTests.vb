@@ -1,0 +1,79 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24: rail consignment notes (CIM), evaluation centres, cockpit, contracts' sync, opened as the main window opens
+''' them on rows the tests make, behind the licence check.
+''' </summary>
+Public Class CimIzJobsTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("cim-iz-")
+    End Sub
+
+    ''' <summary>In the main window: pStep; what it throws fails the test.</summary>
+    Private Sub InMain(ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb))
+        Dim failures = InMainWindow(Function(f)
+                                        pStep(f)
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+    End Sub
+
+    ''' <summary>A waggon type (a transport group that is no lorry) for the note's required waggon.</summary>
+    Private Shared Sub Waggon()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL_GR (KURZ, LANG, IST_LKW) VALUES (N'Bahn', N'Bahnwaggon', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL (KURZ, LANG, ID_T_TRANSPORTMITTEL_GR, LDNR, UNZULASSIG) VALUES (N'Eanos', N'Eanos', 1, 1, 0)")
+    End Sub
+
+    ''' <summary>F_CIM as the CIM node's Neu opens it, its header filled (pWaggon False: its waggon type left empty), saved; the messages it showed.</summary>
+    Private Function NewCim(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pWaggon As Boolean) As String
+        Global.ObneZo.C_Main_TreeView.tsb_Neu(f, "CIM", 0)
+        Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM).Single()
+        LogistikJobsTests.M(c, "uctTransportmittelNr").Value = "31 80 4721 001-2"
+        If pWaggon Then
+            LogistikJobsTests.M(c, "uchTransportmittel").ValueID = "1"
+            LogistikJobsTests.M(c, "uchTransportmittel").Value = "Eanos"
+        End If
+        LogistikJobsTests.M(c, "ucdAusstellungsdatum").Value = New Date(2026, 3, 2)
+        LogistikJobsTests.M(c, "uctVersandNr").Value = "V-77"
+        LogistikJobsTests.Click(c, "bbiSpeichern")
+        c.Dispose()
+        Return Messages()
+    End Function
+
+    <Fact>
+    Public Sub Cim_New_SavedListedChanged()
+        Waggon()
+        InMain(Sub(f)
+                   Assert.Equal("", NewCim(f, True))
+                   ImportJobsTests.FocusNode(f, "CIM")
+                   Assert.Equal({"1"}, ImportJobsTests.Listed(f, "ID"))
+                   ' Bearbeiten on the listed note: it opens read-only, its Bearbeiten lets it be changed.
+                   Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "CIM", 1, False)
+                   Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM).Single()
+                   Assert.Equal("V-77", LogistikJobsTests.M(c, "uctVersandNr").Value)
+                   LogistikJobsTests.Click(c, "bbiBearbeiten")
+                   LogistikJobsTests.M(c, "uctVersandNr").Value = "V-78"
+                   LogistikJobsTests.Click(c, "bbiSpeichern")
+                   Assert.Equal("", Messages())
+                   c.Close()
+               End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT VERSAND_NR, TRANSPORTMITTEL_NR, ID_T_TRANSPORTMITTEL, DATUM_AUSSTELLUNG FROM CIM_KOPF").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("V-78", r("VERSAND_NR").ToString)
+        Assert.Equal("31 80 4721 001-2", r("TRANSPORTMITTEL_NR").ToString)
+        Assert.Equal(1, CInt(r("ID_T_TRANSPORTMITTEL")))
+        Assert.Equal(New Date(2026, 3, 2), CDate(r("DATUM_AUSSTELLUNG")))
+    End Sub
+
+    <Fact>
+    Public Sub Cim_WithoutItsWaggonType_IsRefused()
+        Waggon()
+        Dim shown As String = ""
+        InMain(Sub(f) shown = NewCim(f, False))
+        Assert.Contains("FE-GL-49", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT COUNT(*) FROM CIM_KOPF").Rows(0)(0))
+    End Sub
+
+End Class
