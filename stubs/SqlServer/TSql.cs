@@ -219,7 +219,17 @@ namespace Microsoft.Data.SqlClient
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?\s+((?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*)$", I | RegexOptions.Singleline);
             if (!m.Success || m.Groups[1].Value.Equals("tsql_upd", StringComparison.OrdinalIgnoreCase)) return s;
             string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table, rest = m.Groups[5].Value, set = m.Groups[2].Value;
-            if (!m.Groups[1].Value.Equals(alias, StringComparison.OrdinalIgnoreCase)) return s;
+            if (!m.Groups[1].Value.Equals(alias, StringComparison.OrdinalIgnoreCase))
+            {
+                // x one of the joined tables (JOIN x ON ...): UPDATE x AS tsql_upd SET ... FROM t ... WHERE tsql_upd.ID = x.ID AND (w).
+                var j = Regex.Matches(rest, @"\bJOIN\s+(\w+)(?:\s+(?:AS\s+)?(?!ON\b)(\w+))?\s+ON\b", I).Cast<Match>()
+                    .FirstOrDefault(x => (x.Groups[2].Success ? x.Groups[2].Value : x.Groups[1].Value).Equals(m.Groups[1].Value, StringComparison.OrdinalIgnoreCase));
+                if (j == null) return s;
+                var jw = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+                bool hasWhere = jw.Success && jw.Groups[1].Value.Count(c => c == '(') == jw.Groups[1].Value.Count(c => c == ')');
+                return $"UPDATE {j.Groups[1].Value} AS tsql_upd SET {set} FROM {table}" + (m.Groups[4].Success ? " AS " + alias : "") + " "
+                    + (hasWhere ? jw.Groups[1].Value : rest) + $" WHERE tsql_upd.ID = {m.Groups[1].Value}.ID" + (hasWhere ? $" AND ({jw.Groups[2].Value})" : "");
+            }
             string where = null;
             var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
             if (w.Success && w.Groups[1].Value.Count(c => c == '(') == w.Groups[1].Value.Count(c => c == ')')) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
@@ -227,12 +237,31 @@ namespace Microsoft.Data.SqlClient
             if (!m.Groups[4].Success)
             {
                 src = "tsql_src";
-                var own = new Regex(@"(?<![\w.])" + Regex.Escape(table) + @"\s*\.", I);
-                set = own.Replace(set, src + ".");
-                rest = own.Replace(rest, src + ".");
-                if (where != null) where = own.Replace(where, src + ".");
+                set = OwnTable(set, table, src);
+                rest = OwnTable(rest, table, src);
+                if (where != null) where = OwnTable(where, table, src);
             }
             return $"UPDATE {table} AS tsql_upd SET {set} FROM {table} AS {src} {rest} WHERE tsql_upd.ID = {src}.ID" + (where != null ? $" AND ({where})" : "");
+        }
+
+        /// <summary>t.col in s named src.col, but inside a bracketed subquery that reads t itself (FROM/JOIN t), whose t is its own.</summary>
+        private static string OwnTable(string s, string table, string src)
+        {
+            var own = new Regex(@"(?<![\w.])" + Regex.Escape(table) + @"\s*\.", I);
+            var reads = new Regex(@"\b(?:FROM|JOIN)\s+" + Regex.Escape(table) + @"\b", I);
+            return own.Replace(s, m =>
+            {
+                int depth = 0, open = -1;
+                for (int i = m.Index - 1; i >= 0 && open < 0; i--)
+                    if (s[i] == ')') depth++;
+                    else if (s[i] == '(') { if (depth == 0) open = i; else depth--; }
+                if (open < 0) return src + ".";
+                int close = open + 1;
+                for (int d = 0; close < s.Length; close++)
+                    if (s[close] == '(') d++;
+                    else if (s[close] == ')') { if (d == 0) break; d--; }
+                return reads.IsMatch(s.Substring(open, close - open)) ? m.Value : src + ".";
+            });
         }
 
         /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's
@@ -268,6 +297,10 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
                 "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
                 + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
+            // UPDATE x SET ... OUTPUT INSERTED.c INTO @t FROM ... WHERE w: the keys of the rows the join changes kept first, then the update.
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+(FROM\s+.*?\s+WHERE\s+.*?)\s*(;|(?=\bINSERT\b)|$)", m =>
+                "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[1].Value + "." + m.Groups[3].Value + " " + m.Groups[5].Value
+                + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
             foreach (var n in names) s = Regex.Replace(s, "@" + n + @"\b", "tsql_tv_" + n, I);
             return s;
         }

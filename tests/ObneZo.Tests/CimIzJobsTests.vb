@@ -76,4 +76,33 @@ Public Class CimIzJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT COUNT(*) FROM CIM_KOPF").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub Cim_Reconciled_WithTheTimberEntries()
+        ' A released note and a felling's two timber entries not reconciled yet.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, DATUM_FREIGABE) VALUES (N'CIM-1', 1, GETDATE())")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL, DATUM_HAB) VALUES (N'Schlag Nord', 1, GETDATE())")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, KUBATUR) VALUES (1, 12.5), (1, 7.5)")
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "CIM")
+                   LogistikJobsTests.Click(f, "bbiCIMAbgleich")
+                   Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_Abgleich).Single()
+                   ' The felling picked for the note in the selection list, then reconciled.
+                   Dim pick As New Timer With {.Interval = 300}
+                   AddHandler pick.Tick, Sub()
+                                             Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
+                                             If h Is Nothing OrElse Not h.Visible Then Exit Sub
+                                             pick.Stop()
+                                             Dim g = h.Controls.OfType(Of DataGridView).Single
+                                             g.Rows(0).Selected = True
+                                             h.DialogResult = DialogResult.OK
+                                         End Sub
+                   pick.Start()
+                   LogistikJobsTests.Click(a, "bbiAswahlData")
+                   LogistikJobsTests.Click(a, "bbiAbgleich")
+                   a.Close()
+               End Sub)
+        Assert.Equal({"1", "1"}, DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Sub
+
 End Class
