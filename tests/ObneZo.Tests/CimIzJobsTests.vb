@@ -105,4 +105,51 @@ Public Class CimIzJobsTests
         Assert.Equal({"1", "1"}, DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
+    <Fact>
+    Public Sub Cim_Reconciled_WithDeliveryNoteLines()
+        ' A released note and a delivery note's line not reconciled yet.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, DATUM_FREIGABE) VALUES (N'CIM-1', 1, GETDATE())")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER) VALUES (N'LS-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE) VALUES (1, 24)")
+        LanviVo.C_Optionen.SetNumber("CIM_AUTO_ABGLEICH", 1) ' a picked line is ticked for reconciliation at once
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "CIM")
+                   LogistikJobsTests.Click(f, "bbiCIMAbgleichLfs")
+                   Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).Single()
+                   ' The line picked for the note in the selection list, then reconciled.
+                   Dim pick As New Timer With {.Interval = 300}
+                   AddHandler pick.Tick, Sub()
+                                             Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
+                                             If h Is Nothing OrElse Not h.Visible Then Exit Sub
+                                             pick.Stop()
+                                             h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
+                                             h.DialogResult = DialogResult.OK
+                                         End Sub
+                   pick.Start()
+                   LogistikJobsTests.Click(a, "bbiAswahlData")
+                   LogistikJobsTests.Click(a, "bbiAbgleich")
+                   a.Close()
+               End Sub)
+        Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM LIEFERSCHEIN_DETAIL").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Cockpit_ItsTilesShowTheirGridAndChart()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'HUBER', N'Huber', N'Freiburg'), (N'MAIER', N'Maier', N'Basel')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_COCKPIT (NODE_NAME, NODE_TAG, LDNR, FUR_COCKPIT, TYPE, COMMAND) VALUES " &
+                                   "(N'Adressen', N'ADRESSEN', 1, 1, N'TABLE', N'SELECT ID, KURZ, ORT FROM ADR'), " &
+                                   "(N'Orte', N'ORTE', 2, 1, N'CHART_BAR', N'SELECT ORT, COUNT(*) AS ANZAHL FROM ADR GROUP BY ORT')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'GR_COCKPIT', 1, 0)") ' the user's cockpit opened
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "COCKPIT")
+                   Dim all As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
+                   Dim tiles = CType(LogistikJobsTests.M(all(f).OfType(Of Global.ObneZo.ucCockpit).Single, "lModules"), IEnumerable(Of Global.ObneZo.CockpitModule))
+                   Dim grid = tiles.OfType(Of Global.ObneZo.ucCockpitGrid).Single
+                   Assert.Equal({"HUBER", "MAIER"}, CType(LogistikJobsTests.M(grid, "gcData").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("KURZ").ToString))
+                   Dim chart = tiles.OfType(Of Global.ObneZo.ucCockpitChart).Single
+                   Dim bars = CType(LogistikJobsTests.M(chart, "ccData"), DevExpress.XtraCharts.ChartControl).Series(0).Points
+                   Assert.Equal(2, bars.Count)
+               End Sub)
+    End Sub
+
 End Class
