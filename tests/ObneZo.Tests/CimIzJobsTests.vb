@@ -152,4 +152,58 @@ Public Class CimIzJobsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CareContracts_ExportedToTheOptionsFolder_AndImportedBack()
+        Dim exchange As String = IO.Path.Combine(_dir, "wpv")
+        IO.Directory.CreateDirectory(exchange)
+        LanviVo.C_Optionen.SetText("PFAD_WPV_EXP_IMP", exchange) ' the settings' exchange folder of care contracts,
+        LanviVo.C_Optionen.SetText("EXP_IMP_WPV", "1") ' exchanged by hand
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER, BEMERKUNG, ID_ACL) VALUES (N'WPV-1', N'Pflege Nord', 1)")
+        ' As the login sets them on an installation with a master password (the settings' mail passwords).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        ' The settings opened from their node; its export, then (the other installation's file back) its import.
+        Dim onSettings As Action(Of Global.ObneZo.F_Einstellungen) = Nothing
+        Dim user As New Timer With {.Interval = 300}
+        AddHandler user.Tick, Sub()
+                                  Dim s = Application.OpenForms.OfType(Of Global.ObneZo.F_Einstellungen).FirstOrDefault(Function(x) x.Visible)
+                                  If s Is Nothing Then Exit Sub
+                                  user.Stop()
+                                  Try
+                                      onSettings(s)
+                                  Finally
+                                      s.Close()
+                                  End Try
+                              End Sub
+        ' A button of the settings, clicked on its page as the user opens it (its tab pages chosen).
+        Dim press = Sub(s As Form, n As String)
+                        Dim b = CType(LogistikJobsTests.M(s, n), Button)
+                        Dim c As Control = b
+                        Do While c IsNot Nothing
+                            If TypeOf c Is DevExpress.XtraTab.XtraTabPage Then CType(c.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(c, DevExpress.XtraTab.XtraTabPage)
+                            c = c.Parent
+                        Loop
+                        Application.DoEvents()
+                        b.PerformClick()
+                    End Sub
+        onSettings = Sub(s) press(s, "sbWPVExport")
+        InMain(Sub(f)
+                   user.Start()
+                   Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "GLOB_EINSTEL", False)
+               End Sub)
+        Dim exported = IO.Directory.GetFiles(IO.Path.Combine(exchange, "Export")).Single
+        Assert.Equal(Today.ToString("dd.MM.yyyy"), LanviVo.C_Optionen.GetText("LAST_WPV_EXPORT"))
+        DorlaVex.C_Data.ExecuteSQL("UPDATE WPV_KOPF SET BEMERKUNG = N'geändert'")
+        IO.Directory.CreateDirectory(IO.Path.Combine(exchange, "Import"))
+        IO.File.Copy(exported, IO.Path.Combine(exchange, "Import", IO.Path.GetFileName(exported)))
+        onSettings = Sub(s) press(s, "sbWPVImport")
+        InMain(Sub(f)
+                   user.Start()
+                   Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "GLOB_EINSTEL", False)
+               End Sub)
+        LanviVo.C_SharedData.DPAPIEnabled = False
+        Assert.Equal("Pflege Nord", DorlaVex.C_Data.Table("SELECT BEMERKUNG FROM WPV_KOPF WHERE ID = 1").Rows(0)(0).ToString)
+        Assert.True(IO.File.Exists(IO.Path.Combine(exchange, "Import", "Done", IO.Path.GetFileName(exported))))
+    End Sub
+
 End Class
