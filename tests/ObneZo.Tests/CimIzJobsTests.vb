@@ -206,4 +206,21 @@ Public Class CimIzJobsTests
         Assert.True(IO.File.Exists(IO.Path.Combine(exchange, "Import", "Done", IO.Path.GetFileName(exported))))
     End Sub
 
+    <Fact>
+    Public Sub LogisticsMap_MarksTheListedNoticesAtTheirPositions()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (7.85 47.99)')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, IST_VORLAGE, ID_GEO_POSITION) VALUES (N'BM-001', 0, 1), (N'BM-002', 0, NULL)")
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "BER_MEL")
+                   LogistikJobsTests.Click(f, "bbiMap")
+                   Dim m = Application.OpenForms.OfType(Of CalneRio.F_GMapGridView).Single
+                   Dim poi = CType(LogistikJobsTests.M(m, "olPOI"), GMap.NET.WindowsForms.GMapOverlay)
+                   Dim marker = poi.Markers.Single
+                   Assert.Equal(47.99, marker.Position.Lat, 6)
+                   Assert.Equal(7.85, marker.Position.Lng, 6)
+                   m.Close()
+               End Sub)
+    End Sub
+
 End Class
