@@ -223,4 +223,25 @@ Public Class CimIzJobsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AppConfiguration_ItsModelShowsItsSwitchesAndFields()
+        ' A configuration model of the app: new transport orders allowed, the order's number the first detail field.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, RELATION, MODEL) VALUES (N'Fahrer', N'BRIRIVO_APP_CONFIG', N'')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_APP_KONFIG_KOPF (ID_MODELS, TO_NEU, TO_EDIT) VALUES (1, 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_JALVEVIA_FELDER (FELD_NAME, LANG, TYP) VALUES (N'NUMMER', N'Auftragsnummer', N'TO')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_APP_KONFIG (ID_JALVEVIA_APP_KONFIG_KOPF, ID_T_JALVEVIA_FELDER, ROWNUMBER_DETAIL) VALUES (1, 1, 1)")
+        InMain(Sub(f)
+                   Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "BRIRIVO_APP_CONFIG", False)
+                   Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_Bririvo_AppConfig).Single
+                   Assert.False(LogistikJobsTests.M(c, "uccToNew").ValueChecked) ' no model chosen yet: the defaults
+                   Dim models = CType(LogistikJobsTests.M(c, "bsiModelle"), DevExpress.XtraBars.BarSubItem)
+                   models.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "Fahrer").Item.PerformClick()
+                   Assert.True(LogistikJobsTests.M(c, "uccToNew").ValueChecked)
+                   Assert.False(LogistikJobsTests.M(c, "uccToEdit").ValueChecked)
+                   Dim fields = CType(LogistikJobsTests.M(LogistikJobsTests.M(c, "ucTODetail"), "gcField").DataSource, DataTable)
+                   Assert.Equal({"Auftragsnummer"}, fields.Rows.Cast(Of DataRow).Select(Function(r) r("BEZEICHNUNG").ToString))
+                   c.Close()
+               End Sub)
+    End Sub
+
 End Class
