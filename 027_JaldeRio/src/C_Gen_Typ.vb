@@ -307,7 +307,7 @@ Public Class C_Gen_Typ
                     ' Select Case True takes the first true branch, so the order matters. Any tag
                     ' that begins with "ADR", for example "ADR4711", returns "ADR", and this check
                     ' runs before all the other prefixes.
-                    Case pNodeTag.StartsWith(GenAdr)
+                    Case pNodeTag.StartsWith(GenAdr) Or pNodeTag = "AIZ"
                         Return GenAdr
 
                     ' Or evaluates every operand, so each StartsWith call runs even when an exact

@@ -244,4 +244,29 @@ Public Class CimIzJobsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EvaluationCentres_EachTypeCountsTheRecordsMadeForIt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'HUBER', N'Huber', N'Freiburg'), (N'MAIER', N'Maier', N'Basel')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Schlag 1', 1), (N'Schlag 2', 1), (N'Schlag 3', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ZEIT_ERFASSUNG (ID_ACL, DATUM_BUCHUNG, MENGE) VALUES (1, '2026-03-02', 8)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO KLR (ID_ACL, BELEGENUMMER, DATUM_BUCHUNG, KOSTEN) VALUES (1, N'K-1', '2026-03-02', 100), (1, N'K-2', '2026-03-03', 50)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, RE_NUMMER) VALUES (1, N'R-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, ID_ACL) VALUES (N'B-1', 1), (N'B-2', 1)")
+        Dim counted As New List(Of String)
+        InMain(Sub(f)
+                   For Each t In {"AIZ", "HIZ", "ZIZ", "KIZ", "VIZ", "BIZ"}
+                       ' The centre opened from its node; its tree's first group (the organisation) chosen.
+                       Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, t, False)
+                       Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_IZ_Ribb).Single
+                       Dim tl = CType(LogistikJobsTests.M(c, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                       tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                       Application.DoEvents()
+                       counted.Add(t & "=" & CType(LogistikJobsTests.M(c, "gvIZ"), DevExpress.XtraGrid.Views.Grid.GridView).DataRowCount)
+                       If t = "HIZ" Then Assert.Contains("<B>3</B>", CStr(LogistikJobsTests.M(c, "bsiAnzahl").Caption)) ' the fellings' count in the status bar
+                       c.Close()
+                   Next
+               End Sub)
+        Assert.Equal({"AIZ=2", "HIZ=3", "ZIZ=1", "KIZ=2", "VIZ=1", "BIZ=2"}, counted)
+    End Sub
+
 End Class
