@@ -1338,7 +1338,7 @@ FIn:
     ''' match an existing slot. Without a default text nothing is changed.
     ''' </summary>
     Public Shared Sub SetZusTextStandard(ByVal pIdBM_Kopf As Integer, ByVal pZusTextIndex As Integer)
-        Dim dtZText_kat = DorlaVex.C_Data.Table(c_verm.SQL_ZustexfRTF(pZusTextIndex, True, "BM_KOPF", pIdBM_Kopf))
+        Dim dtZText_kat = DorlaVex.C_Data.Table(c_verm.SQL_ZustexfRTF(pZusTextIndex, True, "BM_KOPF", pIdBM_Kopf, 0))
         If dtZText_kat.Rows.Count > 0 Then
             DorlaVex.C_Data.ExecuteSQL(" UPDATE BM_KOPF" &
                                          " SET ZUS_TEXT_RTF" & pZusTextIndex & " = T_ZUSTEXTE.ZUSTEXT_RICH" &

@@ -361,4 +361,51 @@ Public Class HabJobsTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub NewNotice_FromTheNode_SavedWithItsCustomerHeaderAndPiles()
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'K', 1)",
+                       "INSERT INTO ADR (KURZ, NAME, ORT, UNZULASSIG) VALUES (N'KU', N'Säge Süd', N'Ulm', 0)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P-1', 1), (N'P-2', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5), (1, N'2', 2, 2, 8, 8)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (2, 1, 1)", ' sold to the customer
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_BM_HDS', 1, 1)"} ' the user's tree by list name
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the notice's map control
+        ' The wizard: the list's entries added to the notice and on; its header given a free text and saved.
+        Dim piles As String = "", seen As New HashSet(Of Form), failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible AndAlso Not seen.Contains(w)).ToList()
+                                       Select Case x.Name
+                                           Case "F_IZ_Ribb"
+                                               seen.Add(x)
+                                               Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(x, "tlIZ")
+                                               tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiEinfugenAlles").PerformClick()
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(x, "bbiWeiter").PerformClick()
+                                           Case "F_VermWizzard"
+                                               seen.Add(x)
+                                               Dim uc = CType(x, Global.ObneZo.F_VermWizzard).CurrentControl
+                                               Field(Of Object)(uc, "uctFreiText1").Value = "Halde Nord"
+                                               Field(Of DevExpress.XtraBars.BarButtonItem)(uc, "bbiSpeichern").PerformClick()
+                                       End Select
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Dim shown = InMain(Of Global.ObneZo.F_BM)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "BM", 0),
+                                                Sub(f) piles = String.Join(" ", CType(Field(Of Object)(Field(Of Object)(f, "objPolter"), "gcPolter").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("NUMMER")).OrderBy(Function(n) n)))
+        t.Dispose()
+        If failure IsNot Nothing OrElse shown IsNot Nothing Then Throw New Exception("in the form", If(failure, shown))
+        Assert.Equal("P-1 P-2", piles)
+        Assert.Equal("1 Halde Nord 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, FREITEXT1, (SELECT COUNT(*) FROM BM_HAB WHERE ID_BM_KOPF = BM_KOPF.ID) FROM BM_KOPF LEFT JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
 End Class
