@@ -106,6 +106,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
             s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
+            // INSERT ... VALUES (...) INSERT INTO ...: two statements on one line (a drawn map object's position and its link row).
+            s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which

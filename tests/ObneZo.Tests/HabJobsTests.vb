@@ -408,4 +408,70 @@ Public Class HabJobsTests
         Assert.Equal("1 Halde Nord 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, FREITEXT1, (SELECT COUNT(*) FROM BM_HAB WHERE ID_BM_KOPF = BM_KOPF.ID) FROM BM_KOPF LEFT JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    ''' <summary>A notice whose pile P-1 (with a stored map) lies at a position; pStep runs on its pile map as F_BM opens it, the pile focused.</summary>
+    Private Function OnPileMap(ByVal pStep As Action(Of Global.ObneZo.F_BM_Map)) As Exception
+        For Each q In {"INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'BM-7', 1)",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (14.45 48.14)')",
+                       "INSERT INTO POLTER (NUMMER, ID_GEO_POSITION, BM_KARTE) VALUES (N'P-1', 1, X'FFD8FF')",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'Hieb 1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 12.5, 12.5)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+        Dim failure As Exception = Nothing
+        Using f As New Global.ObneZo.F_BM_Map(True)
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvItems").FocusedRowHandle = 0
+                        pStep(f)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            f.Run(1, False)
+        End Using
+        Return failure
+    End Function
+
+    <Fact>
+    Public Sub PileMap_DeleteImage_RemovesTheFocusedPilesStoredMap()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiDeleteImage").PerformClick()) ' the user confirms
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("SI-GL-25", Messages())
+        Assert.IsType(Of DBNull)(DorlaVex.C_Data.Table("SELECT BM_KARTE FROM POLTER").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub PileMap_AddPOI_RefusedWithoutAPoint_ThenStoredWithThePile()
+        ' In the drawing dialog the user saves first without a point, then clicks the map once, confirms the point's description box and saves.
+        Dim refused As String = "", busy As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.AcceptButton IsNot Nothing AndAlso w.Controls.OfType(Of TextBox).Any())
+                               If box IsNot Nothing Then ' the description's input box
+                                   box.AcceptButton.PerformClick()
+                                   Exit Sub
+                               End If
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
+                               If busy OrElse d Is Nothing OrElse Not d.Visible Then Exit Sub
+                               busy = True
+                               Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                               refused = Messages()
+                               Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
+                               d.BeginInvoke(New Action(Sub() ' the click's input box waits outside this tick
+                                                            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2, map.Height \ 2, 0)})
+                                                            Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                                                        End Sub))
+                           End Sub
+        t.Start()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddPOI").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GM-10", refused)
+        Assert.Equal("1 POI 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT POLTER_GEO.ID_POLTER, POLTER_GEO.TYP, COUNT(GEO_POSITION.ID) FROM POLTER_GEO LEFT JOIN GEO_POSITION ON GEO_POSITION.ID = POLTER_GEO.ID_GEO_POSITION GROUP BY POLTER_GEO.ID_POLTER, POLTER_GEO.TYP").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
 End Class
