@@ -15,6 +15,8 @@ Public Class RechJobsTests
         WfpLocCore.C_Loc.SetLanguage("DE")
         LanviVo.C_SharedData.ID_User = 1
         LanviVo.C_SharedData.ID_ACL = 1
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the printed invoices' report data: this test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
     End Sub
 
     Private Shared Function M(o As Object, n As String) As Object
@@ -48,7 +50,9 @@ Public Class RechJobsTests
     ''' <summary>An invoice of the customer category KUNDE that the user may write, opened with the node's Bearbeiten.</summary>
     Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, N'RE-1', 1, 0)")
+        ' With its customer: an invoice without address is deleted when its form closes (C_Rech.CheckDokument).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 1, N'RE-1', 1, 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
         Dim failure As Exception = Nothing
@@ -220,6 +224,48 @@ Public Class RechJobsTests
         ' 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
         Assert.Equal("120|120|132", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM ANGEBOT_KOPF WHERE ID = 1").Rows(0).ItemArray))
         Assert.Equal("1|12|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM ANGEBOT_MWST").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub Storno_ReleasedInvoice_TheCancellationDocumentIsWritten()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar ' the documents are kept in the database
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 7)")
+        Dim failures As New List(Of Exception)
+        ' The main window's Storno item on the invoice node: the invoice's row selected, the reason asked for.
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falsche Menge"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False), Messages())
+            End Using
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        ' Cancelled with its reason, its printed invoice and the cancellation document stored, its timber released.
+        Dim k = DorlaVex.C_Data.Table("SELECT DATUM_STORNO, ID_USERS_STORNO, BEMERKUNG_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)
+        Assert.False(IsDBNull(k("DATUM_STORNO")))
+        Assert.Equal("1|Falsche Menge", k("ID_USERS_STORNO").ToString & "|" & k("BEMERKUNG_STORNO").ToString)
+        Dim doc = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT, RECH_STORNO_DOKUMENT, RECH_STORNO_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal("RE-1_300.pdf|RE-1_300.pdf", doc("RECH_DOKUMENT").ToString & "|" & doc("RECH_STORNO_DOKUMENT").ToString)
+        Dim storno = Text.Encoding.UTF8.GetString(CType(doc("RECH_STORNO_DOKUMENT_FILE"), Byte()))
+        Assert.Contains("Rechnung Nr.", storno) ' the stored print of the invoice, as cancelled
+        Assert.Contains("02.03.2026", storno)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Storno_InvoiceNotReleased_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'K', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'RE-1', 1)")
+        Using parent As New Form
+            Assert.False(Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False))
+        End Using
+        Assert.Contains("FE-GL-32", Messages())
+        Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 
 End Class

@@ -44,7 +44,8 @@ namespace DevExpress.XtraReports.UI
         /// <summary>The text of the created document, one line per printed control or table row.</summary>
         public IList<string> DocumentLines { get; private set; } = new List<string>();
 
-        public void CreateDocument() { DocumentLines = new ReportDocument(this).Create(); }
+        /// <summary>Creates the document; the report's printing system holds it too (SaveDocument, Print of PrintingSystem).</summary>
+        public void CreateDocument() { DocumentLines = new ReportDocument(this).Create(); PrintingSystem.Lines.Clear(); PrintingSystem.Lines.AddRange(DocumentLines); }
         public void CreateDocument(bool buildPagesInBackground) { CreateDocument(); }
 
         /// <summary>The printing system of the report; LoadDocument puts a saved document's lines in it.</summary>
