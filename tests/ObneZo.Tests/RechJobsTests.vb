@@ -268,4 +268,39 @@ Public Class RechJobsTests
         Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub Create_XRech_ReleasedInvoice_TheXRechnungIsWrittenValidatedAndStored()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT) VALUES (N'20', 20)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'H87', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_INTER, LANG) VALUES (N'DE', N'Deutschland')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        ' The organisation's own address (the seller) and the customer, who takes XRechnungen.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, FIRMA, STRASSE, PLZ, ORT, ID_T_NATIONEN, UID_NUMMER) VALUES (N'1', N'Forstbetrieb Muster', N'Waldweg 1', N'12345', N'Eichstadt', 1, N'DE123456789')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, FIRMA, STRASSE, PLZ, ORT, ID_T_NATIONEN, UID_NUMMER, XRECH_ERHALTEN) VALUES (N'300', N'Sägewerk Beispiel', N'Holzweg 2', N'54321', N'Holzhausen', 1, N'DE987654321', 1)")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET ID_ADR = 1 WHERE ID = 1")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, DATUM_FREIGABE, BRUTTOPREIS) VALUES (1, 1, 2, N'RE-7', 1, '2026-03-02', '2026-03-02', 144)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_ME, ID_T_MWST) VALUES (1, N'Forstpflanzen', 10, 12, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'RE-7_300.pdf')") ' printed
+        ' As the invoice form's XRechnung item makes it (the UBL schema files beside the program).
+        Dim oldDir = Environment.CurrentDirectory, xmlPath As String = ""
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Create_XRech(parent, xmlPath, 1, New ArrayList), Messages())
+            End Using
+        Finally
+            Environment.CurrentDirectory = oldDir
+        End Try
+        Dim doc = DorlaVex.C_Data.Table("SELECT XRECH_DOKUMENT, XRECH_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal("RE-7.xml", doc("XRECH_DOKUMENT").ToString)
+        Dim x = Xml.Linq.XDocument.Load(New IO.MemoryStream(CType(doc("XRECH_DOKUMENT_FILE"), Byte()))).Root
+        Dim b As Xml.Linq.XNamespace = "urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2"
+        Dim a As Xml.Linq.XNamespace = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
+        Assert.Equal("RE-7", x.Element(b + "ID").Value)
+        Assert.Equal("DE987654321", x.Element(a + "AccountingCustomerParty").Descendants(b + "CompanyID").First().Value)
+        Assert.Equal(144D, Decimal.Parse(x.Element(a + "LegalMonetaryTotal").Element(b + "PayableAmount").Value, Globalization.CultureInfo.InvariantCulture))
+        Assert.Equal("Forstpflanzen", x.Element(a + "InvoiceLine").Element(a + "Item").Element(b + "Name").Value)
+    End Sub
+
 End Class
