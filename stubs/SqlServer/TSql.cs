@@ -145,7 +145,7 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
-            s = string.Join(";", Batch(s).Select(st => DeleteFrom(UpdateFrom(st))));
+            s = string.Join(";", Statements(s, null, new int[1]));
             s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
@@ -162,6 +162,9 @@ namespace Microsoft.Data.SqlClient
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
+            // UPDATE t SET ... FROM t [WHERE w]: the FROM names the target alone.
+            var self = Regex.Match(body, @"^(UPDATE\s+(\w+)\s+SET\s+.*?)\s+FROM\s+(\w+)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
+            if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase)) return self.Groups[1].Value + self.Groups[4].Value;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
             if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
@@ -198,6 +201,103 @@ namespace Microsoft.Data.SqlClient
                 parts.Add(part.Substring(start));
             }
             return parts;
+        }
+
+        /// <summary>The statements of a batch (Batch), each through UpdateFrom and DeleteFrom. IF cond BEGIN ... END [ELSE BEGIN ... END]
+        /// (or IF cond / ELSE with one statement): the condition is taken once into a temp table tsql_if&lt;n&gt; and each statement of the
+        /// block is guarded by it (Guarded; ELSE's by its negation, a nested block's by both).</summary>
+        private static IEnumerable<string> Statements(string s, string guard, int[] count)
+        {
+            var ifAt = Regex.Match(s, @"(?<!\b(TABLE|INDEX|VIEW|TRIGGER)\s+)\bIF\b", I);
+            while (ifAt.Success && Depth(s, ifAt.Index) != 0) ifAt = ifAt.NextMatch();
+            if (!ifAt.Success) return Batch(s).Select(st => Guarded(DeleteFrom(UpdateFrom(st)), guard));
+            var list = Batch(s.Substring(0, ifAt.Index)).Select(st => Guarded(DeleteFrom(UpdateFrom(st)), guard)).ToList();
+            int n = ++count[0], condAt = ifAt.Index + ifAt.Length;
+            int condEnd = Head(s, condAt, out bool begin, out int bodyAt);
+            list.Add("DROP TABLE IF EXISTS temp.tsql_if" + n + "; CREATE TEMP TABLE tsql_if" + n + " AS SELECT CASE WHEN " + s.Substring(condAt, condEnd - condAt).Trim() + " THEN 1 ELSE 0 END AS v");
+            string test = "(SELECT v FROM temp.tsql_if" + n + ")";
+            int rest = Block(s, bodyAt, begin, out string body);
+            list.AddRange(Statements(body, (guard == null ? "" : guard + " AND ") + test + " = 1", count));
+            var other = Regex.Match(s.Substring(rest), @"^\s*ELSE\b", I);
+            if (other.Success)
+            {
+                Head(s, rest + other.Length, out begin, out bodyAt);
+                rest = Block(s, bodyAt, begin, out body);
+                list.AddRange(Statements(body, (guard == null ? "" : guard + " AND ") + test + " = 0", count));
+            }
+            list.AddRange(Statements(s.Substring(rest), guard, count));
+            return list;
+        }
+
+        /// <summary>The bracket depth of the text at position at.</summary>
+        private static int Depth(string s, int at) => s.Take(at).Count(c => c == '(') - s.Take(at).Count(c => c == ')');
+
+        /// <summary>Where an IF's condition (or an ELSE) ends after from: at its BEGIN (the block after it), or at the first statement word
+        /// outside brackets (the block there).</summary>
+        private static int Head(string s, int from, out bool begin, out int body)
+        {
+            begin = false;
+            body = s.Length;
+            foreach (Match w in Regex.Matches(s.Substring(from), @"\b(BEGIN|INSERT|UPDATE|DELETE|SELECT|DROP|CREATE|IF)\b", I))
+            {
+                if (Depth(s, from + w.Index) != Depth(s, from)) continue;
+                begin = w.Value.Equals("BEGIN", StringComparison.OrdinalIgnoreCase);
+                body = from + w.Index + (begin ? w.Length : 0);
+                return from + w.Index;
+            }
+            return s.Length;
+        }
+
+        /// <summary>The block from at: to its END (BEGIN and CASE opening, END closing) or its one statement; returns where it stops.</summary>
+        private static int Block(string s, int at, bool begin, out string body)
+        {
+            if (!begin)
+            {
+                var m = Regex.Match(s.Substring(at), @"^\s*IF\b", I);
+                string first = m.Success ? null : Batch(s.Substring(at)).First();
+                if (first == null)
+                {
+                    // IF ... IF ...: the inner IF with its block(s) is the statement.
+                    Head(s, at + m.Length, out bool b2, out int innerAt);
+                    int inner = Block(s, innerAt, b2, out _);
+                    var e = Regex.Match(s.Substring(inner), @"^\s*ELSE\b", I);
+                    if (e.Success)
+                    {
+                        Head(s, inner + e.Length, out b2, out innerAt);
+                        inner = Block(s, innerAt, b2, out _);
+                    }
+                    body = s.Substring(at, inner - at);
+                    return inner;
+                }
+                body = first;
+                return at + first.Length;
+            }
+            int depth = 1;
+            foreach (Match w in Regex.Matches(s.Substring(at), @"\b(BEGIN(?!\s+TRAN)|CASE|END)\b", I))
+            {
+                if (w.Value.Equals("END", StringComparison.OrdinalIgnoreCase) && --depth == 0)
+                {
+                    body = s.Substring(at, w.Index);
+                    return at + w.Index + w.Length;
+                }
+                if (!w.Value.Equals("END", StringComparison.OrdinalIgnoreCase)) depth++;
+            }
+            body = s.Substring(at);
+            return s.Length;
+        }
+
+        /// <summary>One statement that runs only where guard holds: INSERT ... SELECT/VALUES takes its rows only then, UPDATE and DELETE
+        /// add it to their WHERE, a SELECT returns its rows only then. Other statements (DROP, CREATE) run as they are.</summary>
+        private static string Guarded(string st, string guard)
+        {
+            if (guard == null || st.Trim() == "") return st;
+            var ins = Regex.Match(st, @"^(\s*INSERT\s+INTO\s+[\w"".]+\s*(?:\([^()]*\))?\s*)((?:SELECT|VALUES|WITH)\b.*)$", I | RegexOptions.Singleline);
+            if (ins.Success) return ins.Groups[1].Value + "SELECT * FROM (" + ins.Groups[2].Value + ") WHERE " + guard;
+            if (Regex.IsMatch(st, @"^\s*(SELECT|WITH)\b", I)) return "SELECT * FROM (" + st + ") WHERE " + guard;
+            if (!Regex.IsMatch(st, @"^\s*(UPDATE|DELETE)\b", I)) return st;
+            var where = Regex.Matches(st, @"\bWHERE\b", I).Cast<Match>().LastOrDefault(w => Depth(st, w.Index) == 0);
+            return where == null ? st + " WHERE " + guard
+                : st.Substring(0, where.Index) + "WHERE " + guard + " AND (" + st.Substring(where.Index + where.Length) + ")";
         }
 
         /// <summary>One statement DELETE [FROM] x FROM t [[AS] a] JOIN ... [WHERE w] whose x is t or a: SQLite's DELETE FROM t WHERE

@@ -361,4 +361,34 @@ Public Class HabJobsTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub LotPreset_AppliedToAnEntryOfItsLot_AssignsItsCustomer()
+        MasterRows()
+        ' Lot presets in use; preset L7 (the grade from 5 to 15 m) names customer 1 for the outgoing invoices.
+        For Each q In {"INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'LOSVORGABE_VERWENDEN', 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('200', N'Säge Nord', N'SN')",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1)",
+                       "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)",
+                       "INSERT INTO LOS_VORGABE (LOSNR, ORDNUNG, ID_T_HOLZSORTE, LAENGE_VON, LAENGE_BIS, ID_ADR) VALUES (N'L7', 1, 1, 5, 15, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failure = InNewHolz(Sub(f)
+                                    Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern").PerformClick()
+                                    Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                                    xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                                    Dim hab = xtc.SelectedTabPage.Controls(0)
+                                    Dim hds = Field(Of Object)(hab, "ucHDS")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                                    Type(Field(Of Object)(hds, "uctLosKopf"), "L7")
+                                    Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                                    Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                                    Type(Field(Of Object)(hds, "ucnLaenge"), "10")
+                                    Type(Field(Of Object)(hds, "ucnDm"), "35")
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                                End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("1 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_T_KAT_ADRESS, ID_ADR FROM HAB_RECH_DATA").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
 End Class
