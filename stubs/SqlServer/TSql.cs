@@ -110,7 +110,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which
             // UpdateFrom then rewrites); SQLite takes the bare column.
-            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s(?:(?!\bUPDATE\b).)*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
@@ -165,6 +165,12 @@ namespace Microsoft.Data.SqlClient
             // UPDATE t SET ... FROM t [WHERE w]: the FROM names the target alone.
             var self = Regex.Match(body, @"^(UPDATE\s+(\w+)\s+SET\s+.*?)\s+FROM\s+(\w+)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
             if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase)) return self.Groups[1].Value + self.Groups[4].Value;
+            // UPDATE t SET ... FROM x [[AS] a] [INNER] JOIN t ON c [joins] [WHERE w] (the target joined by its own name): SQLite's
+            // UPDATE t SET ... FROM x [AS a] [joins] WHERE (c) [AND (w)].
+            var joined = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|JOIN|WHERE)\b)(\w+))?\s+(?:INNER\s+)?JOIN\s+(\w+)\s+ON\s+(.*?)(\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*?)?(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
+            if (joined.Success && joined.Groups[1].Value.Equals(joined.Groups[5].Value, StringComparison.OrdinalIgnoreCase) && !joined.Groups[1].Value.Equals(joined.Groups[3].Value, StringComparison.OrdinalIgnoreCase))
+                return $"UPDATE {joined.Groups[1].Value} SET {joined.Groups[2].Value} FROM {joined.Groups[3].Value}" + (joined.Groups[4].Success ? " AS " + joined.Groups[4].Value : "")
+                    + joined.Groups[7].Value + $" WHERE ({joined.Groups[6].Value})" + (joined.Groups[8].Success ? $" AND ({joined.Groups[8].Value})" : "");
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
             if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
@@ -375,7 +381,7 @@ namespace Microsoft.Data.SqlClient
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>
         private static string TempTables(string s, List<string> lits)
         {
-            if (s.IndexOf('#') < 0) return s;
+            if (s.IndexOf('#') < 0 && !lits.Any(l => l.Contains("#"))) return s;
             if (Regex.IsMatch(s, @"\bCREATE\s+TABLE\s+#", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
             // OBJECT_ID('tempdb..#x'): whether the connection has that temp table (1 or NULL).
             s = Regex.Replace(s, "\\bOBJECT_ID\\s*\\(\\s*\u0001(\\d+)\u0002\\s*\\)", m =>

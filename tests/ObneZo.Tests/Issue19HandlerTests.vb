@@ -148,4 +148,70 @@ Public Class HandlerTests
         Assert.Equal(newMap, C_Data.Table("SELECT BM_KARTE FROM POLTER WHERE ID = 2").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub AutomAbrech_Fixpreis_TheInvoiceTakesTheSourcePricesLessTheFixedAmount()
+        ' Invoice 1 (printed, to the customer) sold entry 1 (10 fm) at 80 per fm; invoice 2 to the forest owner holds the same entry.
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Waldbesitzer', N'WB')",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 10, 10)",
+                       "INSERT INTO RECH_KOPF (ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER) VALUES (2, 1, N'R-1'), (1, 1, N'R-2')",
+                       "INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, DATUM_RECH_DOKUMENT) VALUES (1, '2026-01-05')",
+                       "INSERT INTO RECH_HOLZ (ID_RECH_KOPF, ID_T_ME, MENGE, PREIS_EINH) VALUES (1, 1, 10, 80)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_RECH_HOLZ, ID_HAB) VALUES (1, 1, 1), (2, NULL, 1)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1, LESEN_2, SCHREIBEN_2, LESEN_3, SCHREIBEN_3, LESEN_4, SCHREIBEN_4) VALUES (N'RECHFA_WALDB', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
+            C_Data.ExecuteSQL(q)
+        Next
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        Dim userBefore = LanviVo.C_SharedData.ID_User, aclBefore = LanviVo.C_SharedData.ID_ACL
+        LanviVo.C_SharedData.ID_User = 1 : LanviVo.C_SharedData.ID_ACL = 1 ' as the login sets them
+        Dim failure As Exception = Nothing
+        Dim clicked As Boolean
+        ' The fixed amount 5 asked by F_Rech_Autom_Fixpreis, confirmed.
+        Dim ask As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler ask.Tick, Sub()
+                                 Dim f = Windows.Forms.Application.OpenForms.OfType(Of Global.ObneZo.F_Rech_Autom_Fixpreis)().FirstOrDefault()
+                                 If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                 ask.Stop()
+                                 Field(f, "ucnFIXBETRAG").Value = "5"
+                                 CType(Field(f, "bbiOK"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                             End Sub
+        ' In the settlement (as F_Rech's button opens it from invoice 1): invoice 2 focused, then bbiFixpreis.
+        Dim run As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler run.Tick, Sub()
+                                 Dim f = Windows.Forms.Application.OpenForms.OfType(Of Global.ObneZo.F_Rech_AutomAbrech)().FirstOrDefault()
+                                 If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                 run.Stop()
+                                 Try
+                                     ' The forest owners' category clicked in the list (its focus comes anew, as when the list is bound).
+                                     CType(Field(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
+                                     Field(f, "gvAbr").FocusedRowHandle = 0
+                                     Field(f, "gvMain").FocusedRowHandle = 0
+                                     ask.Start()
+                                     CType(Field(f, "bbiFixpreis"), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                                     clicked = True
+                                 Catch ex As Exception
+                                     failure = ex
+                                 End Try
+                                 f.Close()
+                             End Sub
+        run.Start()
+        Try
+            Global.ObneZo.C_Rech.RunAutomAbrech(1)
+        Finally
+            run.Dispose() : ask.Dispose()
+            LanviVo.C_SharedData.ID_User = userBefore : LanviVo.C_SharedData.ID_ACL = aclBefore
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.True(clicked, Messages())
+        Assert.Equal(5D, CDec(C_Data.Table("SELECT PREISKALK_FIXBETRAG FROM HAB_KOPF").Rows(0)(0)))
+        ' Its line (beside the total line) and its entry's link to it.
+        Dim r = C_Data.Table("SELECT PREIS_EINH, MENGE FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID WHERE RECH_HOLZ.ID_RECH_KOPF = 2 AND RECH_HOLZ.SUBTOTAL = 0").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("75 10", CDec(r(0)).ToString("0.##") & " " & CDec(r(1)).ToString("0.##"))
+    End Sub
+
 End Class
