@@ -164,11 +164,13 @@ namespace Microsoft.Data.SqlClient
             if (body.Contains(";")) return s;
             // UPDATE t SET ... FROM t [WHERE w]: the FROM names the target alone.
             var self = Regex.Match(body, @"^(UPDATE\s+(\w+)\s+SET\s+.*?)\s+FROM\s+(\w+)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
-            if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase)) return self.Groups[1].Value + self.Groups[4].Value;
+            if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase) && Depth(self.Groups[1].Value, self.Groups[1].Length) == 0)
+                return self.Groups[1].Value + self.Groups[4].Value;
             // UPDATE t SET ... FROM x [[AS] a] [INNER] JOIN t ON c [joins] [WHERE w] (the target joined by its own name): SQLite's
             // UPDATE t SET ... FROM x [AS a] [joins] WHERE (c) [AND (w)].
             var joined = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|JOIN|WHERE)\b)(\w+))?\s+(?:INNER\s+)?JOIN\s+(\w+)\s+ON\s+(.*?)(\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*?)?(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
-            if (joined.Success && joined.Groups[1].Value.Equals(joined.Groups[5].Value, StringComparison.OrdinalIgnoreCase) && !joined.Groups[1].Value.Equals(joined.Groups[3].Value, StringComparison.OrdinalIgnoreCase))
+            if (joined.Success && joined.Groups[1].Value.Equals(joined.Groups[5].Value, StringComparison.OrdinalIgnoreCase) && !joined.Groups[1].Value.Equals(joined.Groups[3].Value, StringComparison.OrdinalIgnoreCase)
+                && Depth(joined.Groups[2].Value, joined.Groups[2].Length) == 0)
                 return $"UPDATE {joined.Groups[1].Value} SET {joined.Groups[2].Value} FROM {joined.Groups[3].Value}" + (joined.Groups[4].Success ? " AS " + joined.Groups[4].Value : "")
                     + joined.Groups[7].Value + $" WHERE ({joined.Groups[6].Value})" + (joined.Groups[8].Success ? $" AND ({joined.Groups[8].Value})" : "");
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
@@ -197,7 +199,7 @@ namespace Microsoft.Data.SqlClient
             foreach (string part in s.Split(';'))
             {
                 int start = 0;
-                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP)\b)", I))
+                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP|ALTER)\b)", I))
                 {
                     string head = part.Substring(start, m.Index - start);
                     if (head.Trim() == "" || head.Count(c => c == '(') != head.Count(c => c == ')') || Regex.IsMatch(head, @"^\s*WITH\b", I)) continue;
@@ -366,11 +368,12 @@ namespace Microsoft.Data.SqlClient
                 names.Add(m.Groups[1].Value);
                 return "DROP TABLE IF EXISTS temp.tsql_tv_" + m.Groups[1].Value + "; CREATE TEMP TABLE tsql_tv_" + m.Groups[1].Value + " " + m.Groups[2].Value + "; ";
             }, I);
+            // INSERT INTO x [(cols)] OUTPUT INSERTED.c INTO @t|#t VALUES (...) | SELECT ...: the rows inserted, then their c kept in @t (or
+            // the temp table #t): the rows of x from the last one inserted back as many as the insert made.
+            s = Regex.Replace(s, @"\bINSERT\s+INTO\s+([\w""]+)(\s*\([^()]*\))?\s*OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+([@#]+\w+)\s+(VALUES\s*\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\)|SELECT\b.*?(?=;|\n\s*(?:CREATE|INSERT|DELETE|UPDATE|DROP|ALTER|SELECT)\b|$))\s*;?", m =>
+                "INSERT INTO " + m.Groups[1].Value + m.Groups[2].Value + " " + m.Groups[5].Value + "; INSERT INTO " + m.Groups[4].Value + " SELECT " + m.Groups[3].Value
+                + " FROM " + m.Groups[1].Value + " WHERE rowid > last_insert_rowid() - changes(); ", I | RegexOptions.Singleline);
             if (names.Count == 0) return s;
-            // INSERT INTO x [(cols)] OUTPUT INSERTED.c INTO @t VALUES (...): the row inserted, then its c kept in @t.
-            s = Regex.Replace(s, @"\bINSERT\s+INTO\s+([\w""]+)(\s*\([^()]*\))?\s*OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+(VALUES\s*\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
-                "INSERT INTO " + m.Groups[1].Value + m.Groups[2].Value + " " + m.Groups[5].Value + "; INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value
-                + " FROM " + m.Groups[1].Value + " WHERE rowid = last_insert_rowid(); ", I);
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
                 "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
                 + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
@@ -435,8 +438,10 @@ namespace Microsoft.Data.SqlClient
         /// a GROUP BY of the items (one item a group) is kept in a subquery that group_concat then joins.</summary>
         private static string StuffForXmlPath(string s)
         {
-            var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*[+,]\\s*", I);
+            var head = new Regex("(?<stuff>\\bSTUFF\\s*\\(\\s*)?\\(\\s*SELECT\\s+(DISTINCT\\s+)?(?(stuff)(\u0001\\d+\u0002)\\s*[+,]\\s*|)", I);
             var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*(\\d+)\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
+            // (SELECT expr FROM ... FOR XML PATH('')) without STUFF: the items joined as they are.
+            var plain = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?(?<n>)", I);
             Match m;
             int from = 0;
             while (from < s.Length && (m = head.Match(s, from)).Success)
@@ -450,10 +455,10 @@ namespace Microsoft.Data.SqlClient
                     else if ((c == 'F' || c == 'f') && depth == 0 && fromAt < 0 && Regex.IsMatch(s.Substring(i), @"^FROM\b", I) && (i == 0 || !char.IsLetterOrDigit(s[i - 1]) && s[i - 1] != '_')) fromAt = i;
                     else if ((c == 'F' || c == 'f') && depth == 0 && fromAt >= 0 && Regex.IsMatch(s.Substring(i), @"^FOR\s+XML\b", I)) end = i;
                 }
-                Match t = end < 0 ? Match.Empty : tail.Match(s.Substring(end));
+                Match t = end < 0 ? Match.Empty : (m.Groups["stuff"].Success ? tail : plain).Match(s.Substring(end));
                 if (end < 0 || !t.Success) { from = m.Index + m.Length; continue; }
                 string expr = s.Substring(m.Index + m.Length, fromAt - m.Index - m.Length).Trim(), rest = s.Substring(fromAt, end - fromAt).TrimEnd();
-                string sep = m.Groups[2].Value, from1 = (int.Parse(t.Groups[3].Value) + 1).ToString();
+                string sep = m.Groups["stuff"].Success ? m.Groups[2].Value : "''", from1 = m.Groups["stuff"].Success ? (int.Parse(t.Groups[3].Value) + 1).ToString() : "1";
                 string repl = m.Groups[1].Success || Regex.IsMatch(rest, @"\bGROUP\s+BY\b", I)
                     ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT " + m.Groups[1].Value + expr + " AS tsql_v " + rest + "))"
                     : "(SELECT substr(group_concat(" + sep + " || (" + expr + "), ''), " + from1 + ") " + rest + ")";

@@ -148,9 +148,10 @@ Public Class HandlerTests
         Assert.Equal(newMap, C_Data.Table("SELECT BM_KARTE FROM POLTER WHERE ID = 2").Rows(0)(0))
     End Sub
 
-    <Fact>
-    Public Sub AutomAbrech_Fixpreis_TheInvoiceTakesTheSourcePricesLessTheFixedAmount()
-        ' Invoice 1 (printed, to the customer) sold entry 1 (10 fm) at 80 per fm; invoice 2 to the forest owner holds the same entry.
+    ''' <summary>Invoice 1 (printed, to the customer) sold entry 1 (10 fm) at 80 per fm; invoice 2 to the forest owner holds the
+    ''' same entry. The settlement opened as F_Rech's button opens it from invoice 1; bbiFixpreis clicked (after the forest owners'
+    ''' category where pCategory), the fixed amount 5 confirmed.</summary>
+    Private Sub Fixpreis(pCategory As Boolean)
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
@@ -187,10 +188,12 @@ Public Class HandlerTests
                                  If f Is Nothing OrElse Not f.Visible Then Exit Sub
                                  run.Stop()
                                  Try
-                                     ' The forest owners' category clicked in the list (its focus comes anew, as when the list is bound).
-                                     CType(Field(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
-                                     Field(f, "gvAbr").FocusedRowHandle = 0
-                                     Field(f, "gvMain").FocusedRowHandle = 0
+                                     If pCategory Then
+                                         ' The forest owners' category clicked in the list (its focus comes anew, as when the list is bound).
+                                         CType(Field(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
+                                         Field(f, "gvAbr").FocusedRowHandle = 0
+                                         Field(f, "gvMain").FocusedRowHandle = 0
+                                     End If
                                      ask.Start()
                                      CType(Field(f, "bbiFixpreis"), DevExpress.XtraBars.BarButtonItem).PerformClick()
                                      clicked = True
@@ -208,10 +211,22 @@ Public Class HandlerTests
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.True(clicked, Messages())
+    End Sub
+
+    <Fact>
+    Public Sub AutomAbrech_Fixpreis_TheInvoiceTakesTheSourcePricesLessTheFixedAmount()
+        Fixpreis(True)
         Assert.Equal(5D, CDec(C_Data.Table("SELECT PREISKALK_FIXBETRAG FROM HAB_KOPF").Rows(0)(0)))
         ' Its line (beside the total line) and its entry's link to it.
         Dim r = C_Data.Table("SELECT PREIS_EINH, MENGE FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID WHERE RECH_HOLZ.ID_RECH_KOPF = 2 AND RECH_HOLZ.SUBTOTAL = 0").Rows.Cast(Of DataRow).Single()
         Assert.Equal("75 10", CDec(r(0)).ToString("0.##") & " " & CDec(r(1)).ToString("0.##"))
+    End Sub
+
+    <Fact>
+    Public Sub AutomAbrech_Fixpreis_WithoutAFocusedInvoice_IsRefused()
+        Fixpreis(False)
+        Assert.Contains("FE-GL-01", Messages())
+        Assert.True(IsDBNull(C_Data.Table("SELECT PREISKALK_FIXBETRAG FROM HAB_KOPF").Rows(0)(0)))
     End Sub
 
 End Class
