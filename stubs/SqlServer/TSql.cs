@@ -173,6 +173,8 @@ namespace Microsoft.Data.SqlClient
                 && Depth(joined.Groups[2].Value, joined.Groups[2].Length) == 0)
                 return $"UPDATE {joined.Groups[1].Value} SET {joined.Groups[2].Value} FROM {joined.Groups[3].Value}" + (joined.Groups[4].Success ? " AS " + joined.Groups[4].Value : "")
                     + joined.Groups[7].Value + $" WHERE ({joined.Groups[6].Value})" + (joined.Groups[8].Success ? $" AND ({joined.Groups[8].Value})" : "");
+            string later = UpdateFromLaterJoin(body);
+            if (later != null) return later;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
             if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
@@ -189,6 +191,20 @@ namespace Microsoft.Data.SqlClient
             if (m.Groups[6].Success) conds.Add("(" + m.Groups[6].Value + ")");
             string alias = m.Groups[4].Success ? " AS " + m.Groups[4].Value : "";
             return $"UPDATE {m.Groups[3].Value}{alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
+        }
+
+        /// <summary>One statement UPDATE t SET ... FROM x [[AS] a] JOIN ... JOIN t ON c [JOIN ...] [WHERE w] (the target joined by its
+        /// own name after the second table): SQLite's UPDATE t AS tsql_upd SET ... FROM (the same joins) WHERE tsql_upd.ID = t.ID
+        /// [AND (w)], the target being that row of the join. Null where the statement is another.</summary>
+        private static string UpdateFromLaterJoin(string body)
+        {
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|JOIN)\b)\w+)?\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+\w+(?:\s+(?:AS\s+)?(?!ON\b)\w+)?\s+ON\s+.*)$", I | RegexOptions.Singleline);
+            if (!m.Success || Depth(m.Groups[2].Value, m.Groups[2].Length) != 0) return null;
+            string t = Regex.Escape(m.Groups[1].Value), rest = m.Groups[3].Value, where = null;
+            if (Regex.IsMatch(rest, @"^" + t + @"\b", I) || !Regex.IsMatch(rest, @"\bJOIN\s+" + t + @"\s+ON\b", I)) return null;
+            var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+            if (w.Success && Depth(w.Groups[1].Value, w.Groups[1].Length) == 0) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
+            return $"UPDATE {m.Groups[1].Value} AS tsql_upd SET {m.Groups[2].Value} FROM {rest} WHERE tsql_upd.ID = {m.Groups[1].Value}.ID" + (where != null ? $" AND ({where})" : "");
         }
 
         /// <summary>The statements of a batch: split at semicolons, and at a new line that begins a statement (T-SQL needs no
@@ -394,6 +410,8 @@ namespace Microsoft.Data.SqlClient
             }, I);
             s = Regex.Replace(s, @"\bIF\s+(\(SELECT 1 FROM sqlite_temp_master WHERE type = 'table' AND name = '\w+' COLLATE NOCASE\))\s+IS\s+NOT\s+NULL\s+DROP\s+TABLE\s+", "DROP TABLE IF EXISTS ", I);
             s = Regex.Replace(s, @"\bCREATE\s+TABLE\s+(?=#)", "CREATE TEMP TABLE ", I);
+            // SELECT cols INTO #x ... on a new line after another statement: a statement of its own.
+            s = Regex.Replace(s, @"(?<=[^\s;][^\S\n]*)\n(\s*)(?=SELECT\s+(?:(?!\bFROM\b|\bINSERT\b)[^;()])*?\bINTO\s+#)", ";\n$1", I);
             // SELECT cols INTO #x FROM ...: CREATE TEMP TABLE #x AS SELECT cols FROM ...
             s = Regex.Replace(s, @"(^|;)(\s*)SELECT\b((?:(?!;|\bINSERT\b|\bSELECT\b).)*?)\bINTO\s+(#+\w+)", "$1$2CREATE TEMP TABLE $4 AS SELECT$3", I | RegexOptions.Singleline);
             return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");

@@ -258,6 +258,35 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub StornoUndNeu_ReleasedInvoice_ANewInvoiceTakesItsHeaderAndTimber()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE, BEMERKUNG_EXTERN) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02', N'Los 4')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_FREE (ID_RECH_KOPF, FREITEXT1) VALUES (1, N'Abt. 12')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 7)")
+        Dim failures As New List(Of Exception)
+        ' The main window's Storno & Neu item: the reason asked for, then the invoice cancelled and a new one made from it.
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falscher Preis"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Storno(parent, 1, True, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False), Messages())
+            End Using
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+        ' The new invoice: the header's customer and texts, its free fields, the timber; not released, not cancelled.
+        Dim n = DorlaVex.C_Data.Table("SELECT ID_ADR_KU, BEMERKUNG_EXTERN, DATUM_FREIGABE, DATUM_STORNO FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("1|Los 4", n("ID_ADR_KU").ToString & "|" & n("BEMERKUNG_EXTERN").ToString)
+        Assert.True(IsDBNull(n("DATUM_FREIGABE")) AndAlso IsDBNull(n("DATUM_STORNO")))
+        Assert.Equal("Abt. 12", DorlaVex.C_Data.Table("SELECT FREITEXT1 FROM RECH_KOPF_FREE WHERE ID_RECH_KOPF = 2").Rows(0)(0).ToString)
+        Assert.Equal("2|7", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_RECH_KOPF, ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub Storno_InvoiceNotReleased_IsRefusedWithItsMessage()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'K', 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'RE-1', 1)")
@@ -301,6 +330,51 @@ Public Class RechJobsTests
         Assert.Equal("DE987654321", x.Element(a + "AccountingCustomerParty").Descendants(b + "CompanyID").First().Value)
         Assert.Equal(144D, Decimal.Parse(x.Element(a + "LegalMonetaryTotal").Element(b + "PayableAmount").Value, Globalization.CultureInfo.InvariantCulture))
         Assert.Equal("Forstpflanzen", x.Element(a + "InvoiceLine").Element(a + "Item").Element(b + "Name").Value)
+    End Sub
+
+    <Fact>
+    Public Sub Storno_WithCancellationInvoice_TheCancellationIsWrittenAndLinked()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        Dim template = IO.Path.Combine(_dir, "R_RechSo.repx")
+        IO.File.WriteAllText(template, "<XtraReport />") ' a layout in XML form: the report class draws it
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'BELEG_FUR_STORNO', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, TEMPLATE_PATH_STANDART) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1, @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, template)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_RECHNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'ST-NUM', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_FREE (ID_RECH_KOPF) VALUES (1)")
+        Dim failures As New List(Of Exception), done As Boolean
+        Dim kopf As New Timer With {.Interval = 100}
+        AddHandler kopf.Tick, Sub()
+                                  Dim u = Application.OpenForms.Cast(Of Form).SelectMany(Function(x) x.Controls.OfType(Of Global.ObneZo.ucKopf_edit)).FirstOrDefault()
+                                  If u Is Nothing OrElse Not u.Visible Then Exit Sub
+                                  kopf.Stop()
+                                  Try
+                                      Click(u, "bbiSpeichern")
+                                  Catch ex As Exception
+                                      failures.Add(ex)
+                                      u.ParentForm.Dispose()
+                                  End Try
+                              End Sub
+        kopf.Start()
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falsche Menge"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                done = Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False)
+            End Using
+        End Using
+        kopf.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        Assert.True(done, Messages())
+        ' The invoice cancelled; the cancellation invoice numbered, released and printed, linked to it, itself cancelled.
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+        Dim st = DorlaVex.C_Data.Table("SELECT NUMMER, ID_RECH_KOPF_STORNO_REF, BEMERKUNG_STORNO, DATUM_FREIGABE, DATUM_STORNO FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("ST-1|1|Falsche Menge", st("NUMMER").ToString & "|" & st("ID_RECH_KOPF_STORNO_REF").ToString & "|" & st("BEMERKUNG_STORNO").ToString)
+        Assert.False(IsDBNull(st("DATUM_FREIGABE")) OrElse IsDBNull(st("DATUM_STORNO")))
+        Assert.Equal("ST-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_STORNO_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 2").Rows(0)(0).ToString)
     End Sub
 
 End Class
