@@ -298,6 +298,40 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub AutomAbrech_FromASoldInvoice_TheForestOwnersSettlementIsMade()
+        ' Invoice 1 (printed) sold entry 1 (10 fm at 80) to the customer; its forest owner has no settlement yet.
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Waldbesitzer', N'WB')",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 10, 10)",
+                       "INSERT INTO RECH_KOPF (ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, DATUM_FREIGABE) VALUES (2, 1, N'R-1', '2026-01-05')",
+                       "INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, DATUM_RECH_DOKUMENT) VALUES (1, '2026-01-05')",
+                       "INSERT INTO RECH_HOLZ (ID_RECH_KOPF, ID_T_ME, MENGE, PREIS_EINH) VALUES (1, 1, 10, 80)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_RECH_HOLZ, ID_HAB) VALUES (1, 1, 1)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failures As New List(Of Exception)
+        ' The settlement as F_Rech's button opens it from invoice 1: the forest owners' category chosen, Neu clicked.
+        Using tm = OnDialog(Of Global.ObneZo.F_Rech_AutomAbrech)(
+            Sub(f)
+                CType(M(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
+                M(f, "gvAbr").FocusedRowHandle = 0
+                Click(f, "bbiNeu")
+            End Sub, failures)
+            Global.ObneZo.C_Rech.RunAutomAbrech(1)
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the settlement; messages: " & Messages(), failures(0))
+        Dim n = DorlaVex.C_Data.Table("SELECT ID_T_KAT_ADRESS, ID_ADR_KU FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("1|1", n("ID_T_KAT_ADRESS").ToString & "|" & n("ID_ADR_KU").ToString)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB WHERE ID_RECH_KOPF = 2 AND ID_HAB = 1").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Create_XRech_ReleasedInvoice_TheXRechnungIsWrittenValidatedAndStored()
         LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT) VALUES (N'20', 20)")
