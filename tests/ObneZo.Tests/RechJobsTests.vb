@@ -331,6 +331,51 @@ Public Class RechJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB WHERE ID_RECH_KOPF = 2 AND ID_HAB = 1").Rows.Count)
     End Sub
 
+    ''' <summary>Invoice 1 (a goods line, its payment method) printed as the main window's Seriendruck item
+    ''' runs it on the selected invoice: the invoice ticked, Ausdruck clicked.</summary>
+    Private Sub Seriendruck()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        LanviVo.C_SharedData.PathPrintTempLates = _dir ' the templates offered: the category's own
+        Dim template = IO.Path.Combine(_dir, "R_Rech.repx")
+        IO.File.WriteAllText(template, "<XtraReport />")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_KALK_AUSSCHLIESSEN, IST_AUSGANGSRECHNUNG, TEMPLATE_PATH_STANDART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 0, 1, @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, template)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_RECHNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'RE-NUM', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ZAHLART (KURZ, LANG, FUR_AUSGANGSRECHNUNG) VALUES (N'UE', N'Überweisung', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, DATUM_RECH, NETTOTAGE, ID_T_ZAHLART) VALUES (1, 1, 1, 1, '2026-03-02', 30, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT) VALUES (N'20', 20)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Forstpflanzen', 10, 12, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+        Dim failures As New List(Of Exception)
+        DorlaVex.C_Data.ExecuteSQL("CREATE TABLE #AUTOMAT_ABRECH (ID int PRIMARY KEY)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO #AUTOMAT_ABRECH (ID) VALUES (1)")
+        Using pdf = OnDialog(Of CalneRio.F_ViewerPdf)(Sub(v) v.Refresh(), failures) ' the printed PDF shown, closed
+            Using tm = OnDialog(Of Global.ObneZo.F_Rech_AutomAbrech)(
+                Sub(f)
+                    CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "AUSWAHL", True)
+                    Click(f, "bbiAusdruck")
+                End Sub, failures)
+                Using a As New Global.ObneZo.F_Rech_AutomAbrech
+                    a.Run("DRUCK", 1, 0)
+                End Using
+            End Using
+        End Using
+        DorlaVex.C_Data.ExecuteSQL("DROP TABLE #AUTOMAT_ABRECH")
+        If failures.Count > 0 Then Throw New Exception("in the print; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub Seriendruck_SelectedInvoice_IsNumberedReleasedAndPrinted()
+        Seriendruck()
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, DATUM_FREIGABE FROM RECH_KOPF WHERE ID = 1").Rows(0)
+        Assert.Equal("RE-1", k("NUMMER").ToString)
+        Assert.False(IsDBNull(k("DATUM_FREIGABE")))
+        ' Its print stored, and the printed batch exported (the PDF the viewer shows).
+        Assert.Equal("RE-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)(0).ToString)
+        Assert.Single(IO.Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
     <Fact>
     Public Sub Create_XRech_ReleasedInvoice_TheXRechnungIsWrittenValidatedAndStored()
         LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
