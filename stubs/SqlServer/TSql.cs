@@ -112,7 +112,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which
             // UpdateFrom then rewrites); SQLite takes the bare column.
-            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s.*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s(?:(?!\bUPDATE\b).)*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
             // Geometry columns hold WKT text: the envelope corners and the type that the map export reads.
             s = Regex.Replace(s, @"\b(\w+)\.MakeValid\(\)\.STEnvelope\(\)\.STPointN\((\d)\)\.ST([XY])\b", "tsql_geo_envpoint($1,$2,'$3')", I);
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.MakeValid\(\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type($1)", I);
@@ -159,7 +159,7 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
-            s = string.Join(";", Batch(s).Select(st => DeleteFrom(UpdateFrom(st))));
+            s = string.Join(";", Statements(s, null, new int[1]));
             s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
@@ -176,6 +176,19 @@ namespace Microsoft.Data.SqlClient
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
+            // UPDATE t SET ... FROM t [WHERE w]: the FROM names the target alone.
+            var self = Regex.Match(body, @"^(UPDATE\s+(\w+)\s+SET\s+.*?)\s+FROM\s+(\w+)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
+            if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase) && Depth(self.Groups[1].Value, self.Groups[1].Length) == 0)
+                return self.Groups[1].Value + self.Groups[4].Value;
+            // UPDATE t SET ... FROM x [[AS] a] [INNER] JOIN t ON c [joins] [WHERE w] (the target joined by its own name): SQLite's
+            // UPDATE t SET ... FROM x [AS a] [joins] WHERE (c) [AND (w)].
+            var joined = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|JOIN|WHERE)\b)(\w+))?\s+(?:INNER\s+)?JOIN\s+(\w+)\s+ON\s+(.*?)(\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*?)?(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
+            if (joined.Success && joined.Groups[1].Value.Equals(joined.Groups[5].Value, StringComparison.OrdinalIgnoreCase) && !joined.Groups[1].Value.Equals(joined.Groups[3].Value, StringComparison.OrdinalIgnoreCase)
+                && Depth(joined.Groups[2].Value, joined.Groups[2].Length) == 0)
+                return $"UPDATE {joined.Groups[1].Value} SET {joined.Groups[2].Value} FROM {joined.Groups[3].Value}" + (joined.Groups[4].Success ? " AS " + joined.Groups[4].Value : "")
+                    + joined.Groups[7].Value + $" WHERE ({joined.Groups[6].Value})" + (joined.Groups[8].Success ? $" AND ({joined.Groups[8].Value})" : "");
+            string later = UpdateFromLaterJoin(body);
+            if (later != null) return later;
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
             if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
@@ -194,6 +207,20 @@ namespace Microsoft.Data.SqlClient
             return $"UPDATE {m.Groups[3].Value}{alias} SET {set} FROM {string.Join(", ", from)} WHERE {string.Join(" AND ", conds)}";
         }
 
+        /// <summary>One statement UPDATE t SET ... FROM x [[AS] a] JOIN ... JOIN t ON c [JOIN ...] [WHERE w] (the target joined by its
+        /// own name after the second table): SQLite's UPDATE t AS tsql_upd SET ... FROM (the same joins) WHERE tsql_upd.ID = t.ID
+        /// [AND (w)], the target being that row of the join. Null where the statement is another.</summary>
+        private static string UpdateFromLaterJoin(string body)
+        {
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|JOIN)\b)\w+)?\s+(?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+\w+(?:\s+(?:AS\s+)?(?!ON\b)\w+)?\s+ON\s+.*)$", I | RegexOptions.Singleline);
+            if (!m.Success || Depth(m.Groups[2].Value, m.Groups[2].Length) != 0) return null;
+            string t = Regex.Escape(m.Groups[1].Value), rest = m.Groups[3].Value, where = null;
+            if (Regex.IsMatch(rest, @"^" + t + @"\b", I) || !Regex.IsMatch(rest, @"\bJOIN\s+" + t + @"\s+ON\b", I)) return null;
+            var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+            if (w.Success && Depth(w.Groups[1].Value, w.Groups[1].Length) == 0) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
+            return $"UPDATE {m.Groups[1].Value} AS tsql_upd SET {m.Groups[2].Value} FROM {rest} WHERE tsql_upd.ID = {m.Groups[1].Value}.ID" + (where != null ? $" AND ({where})" : "");
+        }
+
         /// <summary>The statements of a batch: split at semicolons, and at a new line that begins a statement (T-SQL needs no
         /// semicolon between statements) where the text before it closes all its brackets and is no WITH's head.</summary>
         private static IEnumerable<string> Batch(string s)
@@ -202,7 +229,7 @@ namespace Microsoft.Data.SqlClient
             foreach (string part in s.Split(';'))
             {
                 int start = 0;
-                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP)\b)", I))
+                foreach (Match m in Regex.Matches(part, @"\n\s*(?=(CREATE|INSERT|DELETE|UPDATE|DROP|ALTER)\b)", I))
                 {
                     string head = part.Substring(start, m.Index - start);
                     if (head.Trim() == "" || head.Count(c => c == '(') != head.Count(c => c == ')') || Regex.IsMatch(head, @"^\s*WITH\b", I)) continue;
@@ -212,6 +239,103 @@ namespace Microsoft.Data.SqlClient
                 parts.Add(part.Substring(start));
             }
             return parts;
+        }
+
+        /// <summary>The statements of a batch (Batch), each through UpdateFrom and DeleteFrom. IF cond BEGIN ... END [ELSE BEGIN ... END]
+        /// (or IF cond / ELSE with one statement): the condition is taken once into a temp table tsql_if&lt;n&gt; and each statement of the
+        /// block is guarded by it (Guarded; ELSE's by its negation, a nested block's by both).</summary>
+        private static IEnumerable<string> Statements(string s, string guard, int[] count)
+        {
+            var ifAt = Regex.Match(s, @"(?<!\b(TABLE|INDEX|VIEW|TRIGGER)\s+)\bIF\b", I);
+            while (ifAt.Success && Depth(s, ifAt.Index) != 0) ifAt = ifAt.NextMatch();
+            if (!ifAt.Success) return Batch(s).Select(st => Guarded(DeleteFrom(UpdateFrom(st)), guard));
+            var list = Batch(s.Substring(0, ifAt.Index)).Select(st => Guarded(DeleteFrom(UpdateFrom(st)), guard)).ToList();
+            int n = ++count[0], condAt = ifAt.Index + ifAt.Length;
+            int condEnd = Head(s, condAt, out bool begin, out int bodyAt);
+            list.Add("DROP TABLE IF EXISTS temp.tsql_if" + n + "; CREATE TEMP TABLE tsql_if" + n + " AS SELECT CASE WHEN " + s.Substring(condAt, condEnd - condAt).Trim() + " THEN 1 ELSE 0 END AS v");
+            string test = "(SELECT v FROM temp.tsql_if" + n + ")";
+            int rest = Block(s, bodyAt, begin, out string body);
+            list.AddRange(Statements(body, (guard == null ? "" : guard + " AND ") + test + " = 1", count));
+            var other = Regex.Match(s.Substring(rest), @"^\s*ELSE\b", I);
+            if (other.Success)
+            {
+                Head(s, rest + other.Length, out begin, out bodyAt);
+                rest = Block(s, bodyAt, begin, out body);
+                list.AddRange(Statements(body, (guard == null ? "" : guard + " AND ") + test + " = 0", count));
+            }
+            list.AddRange(Statements(s.Substring(rest), guard, count));
+            return list;
+        }
+
+        /// <summary>The bracket depth of the text at position at.</summary>
+        private static int Depth(string s, int at) => s.Take(at).Count(c => c == '(') - s.Take(at).Count(c => c == ')');
+
+        /// <summary>Where an IF's condition (or an ELSE) ends after from: at its BEGIN (the block after it), or at the first statement word
+        /// outside brackets (the block there).</summary>
+        private static int Head(string s, int from, out bool begin, out int body)
+        {
+            begin = false;
+            body = s.Length;
+            foreach (Match w in Regex.Matches(s.Substring(from), @"\b(BEGIN|INSERT|UPDATE|DELETE|SELECT|DROP|CREATE|IF)\b", I))
+            {
+                if (Depth(s, from + w.Index) != Depth(s, from)) continue;
+                begin = w.Value.Equals("BEGIN", StringComparison.OrdinalIgnoreCase);
+                body = from + w.Index + (begin ? w.Length : 0);
+                return from + w.Index;
+            }
+            return s.Length;
+        }
+
+        /// <summary>The block from at: to its END (BEGIN and CASE opening, END closing) or its one statement; returns where it stops.</summary>
+        private static int Block(string s, int at, bool begin, out string body)
+        {
+            if (!begin)
+            {
+                var m = Regex.Match(s.Substring(at), @"^\s*IF\b", I);
+                string first = m.Success ? null : Batch(s.Substring(at)).First();
+                if (first == null)
+                {
+                    // IF ... IF ...: the inner IF with its block(s) is the statement.
+                    Head(s, at + m.Length, out bool b2, out int innerAt);
+                    int inner = Block(s, innerAt, b2, out _);
+                    var e = Regex.Match(s.Substring(inner), @"^\s*ELSE\b", I);
+                    if (e.Success)
+                    {
+                        Head(s, inner + e.Length, out b2, out innerAt);
+                        inner = Block(s, innerAt, b2, out _);
+                    }
+                    body = s.Substring(at, inner - at);
+                    return inner;
+                }
+                body = first;
+                return at + first.Length;
+            }
+            int depth = 1;
+            foreach (Match w in Regex.Matches(s.Substring(at), @"\b(BEGIN(?!\s+TRAN)|CASE|END)\b", I))
+            {
+                if (w.Value.Equals("END", StringComparison.OrdinalIgnoreCase) && --depth == 0)
+                {
+                    body = s.Substring(at, w.Index);
+                    return at + w.Index + w.Length;
+                }
+                if (!w.Value.Equals("END", StringComparison.OrdinalIgnoreCase)) depth++;
+            }
+            body = s.Substring(at);
+            return s.Length;
+        }
+
+        /// <summary>One statement that runs only where guard holds: INSERT ... SELECT/VALUES takes its rows only then, UPDATE and DELETE
+        /// add it to their WHERE, a SELECT returns its rows only then. Other statements (DROP, CREATE) run as they are.</summary>
+        private static string Guarded(string st, string guard)
+        {
+            if (guard == null || st.Trim() == "") return st;
+            var ins = Regex.Match(st, @"^(\s*INSERT\s+INTO\s+[\w"".]+\s*(?:\([^()]*\))?\s*)((?:SELECT|VALUES|WITH)\b.*)$", I | RegexOptions.Singleline);
+            if (ins.Success) return ins.Groups[1].Value + "SELECT * FROM (" + ins.Groups[2].Value + ") WHERE " + guard;
+            if (Regex.IsMatch(st, @"^\s*(SELECT|WITH)\b", I)) return "SELECT * FROM (" + st + ") WHERE " + guard;
+            if (!Regex.IsMatch(st, @"^\s*(UPDATE|DELETE)\b", I)) return st;
+            var where = Regex.Matches(st, @"\bWHERE\b", I).Cast<Match>().LastOrDefault(w => Depth(st, w.Index) == 0);
+            return where == null ? st + " WHERE " + guard
+                : st.Substring(0, where.Index) + "WHERE " + guard + " AND (" + st.Substring(where.Index + where.Length) + ")";
         }
 
         /// <summary>One statement DELETE [FROM] x FROM t [[AS] a] JOIN ... [WHERE w] whose x is t or a: SQLite's DELETE FROM t WHERE
@@ -303,11 +427,12 @@ namespace Microsoft.Data.SqlClient
                 names.Add(m.Groups[1].Value);
                 return "DROP TABLE IF EXISTS temp.tsql_tv_" + m.Groups[1].Value + "; CREATE TEMP TABLE tsql_tv_" + m.Groups[1].Value + " " + m.Groups[2].Value + "; ";
             }, I);
+            // INSERT INTO x [(cols)] OUTPUT INSERTED.c INTO @t|#t VALUES (...) | SELECT ...: the rows inserted, then their c kept in @t (or
+            // the temp table #t): the rows of x from the last one inserted back as many as the insert made.
+            s = Regex.Replace(s, @"\bINSERT\s+INTO\s+([\w""]+)(\s*\([^()]*\))?\s*OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+([@#]+\w+)\s+(VALUES\s*\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\)|SELECT\b.*?(?=;|\n\s*(?:CREATE|INSERT|DELETE|UPDATE|DROP|ALTER|SELECT)\b|$))\s*;?", m =>
+                "INSERT INTO " + m.Groups[1].Value + m.Groups[2].Value + " " + m.Groups[5].Value + "; INSERT INTO " + m.Groups[4].Value + " SELECT " + m.Groups[3].Value
+                + " FROM " + m.Groups[1].Value + " WHERE rowid > last_insert_rowid() - changes(); ", I | RegexOptions.Singleline);
             if (names.Count == 0) return s;
-            // INSERT INTO x [(cols)] OUTPUT INSERTED.c INTO @t VALUES (...): the row inserted, then its c kept in @t.
-            s = Regex.Replace(s, @"\bINSERT\s+INTO\s+([\w""]+)(\s*\([^()]*\))?\s*OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+(VALUES\s*\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
-                "INSERT INTO " + m.Groups[1].Value + m.Groups[2].Value + " " + m.Groups[5].Value + "; INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value
-                + " FROM " + m.Groups[1].Value + " WHERE rowid = last_insert_rowid(); ", I);
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
                 "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
                 + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
@@ -322,7 +447,7 @@ namespace Microsoft.Data.SqlClient
         /// <summary>Temporary tables #x (and ##x): SQLite's temp tables of the connection, named tsql_tmp_x.</summary>
         private static string TempTables(string s, List<string> lits)
         {
-            if (s.IndexOf('#') < 0) return s;
+            if (s.IndexOf('#') < 0 && !lits.Any(l => l.Contains("#"))) return s;
             if (Regex.IsMatch(s, @"\bCREATE\s+TABLE\s+#", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
             // OBJECT_ID('tempdb..#x'): whether the connection has that temp table (1 or NULL).
             s = Regex.Replace(s, "\\bOBJECT_ID\\s*\\(\\s*\u0001(\\d+)\u0002\\s*\\)", m =>
@@ -332,6 +457,8 @@ namespace Microsoft.Data.SqlClient
             }, I);
             s = Regex.Replace(s, @"\bIF\s+(\(SELECT 1 FROM sqlite_temp_master WHERE type = 'table' AND name = '\w+' COLLATE NOCASE\))\s+IS\s+NOT\s+NULL\s+DROP\s+TABLE\s+", "DROP TABLE IF EXISTS ", I);
             s = Regex.Replace(s, @"\bCREATE\s+TABLE\s+(?=#)", "CREATE TEMP TABLE ", I);
+            // SELECT cols INTO #x ... on a new line after another statement: a statement of its own.
+            s = Regex.Replace(s, @"(?<=[^\s;][^\S\n]*)\n(\s*)(?=SELECT\s+(?:(?!\bFROM\b|\bINSERT\b)[^;()])*?\bINTO\s+#)", ";\n$1", I);
             // SELECT cols INTO #x FROM ...: CREATE TEMP TABLE #x AS SELECT cols FROM ...
             s = Regex.Replace(s, @"(^|;)(\s*)SELECT\b((?:(?!;|\bINSERT\b|\bSELECT\b).)*?)\bINTO\s+(#+\w+)", "$1$2CREATE TEMP TABLE $4 AS SELECT$3", I | RegexOptions.Singleline);
             return Regex.Replace(s, @"(?<![\w#])#+(\w+)", "tsql_tmp_$1");
@@ -376,8 +503,10 @@ namespace Microsoft.Data.SqlClient
         /// a GROUP BY of the items (one item a group) is kept in a subquery that group_concat then joins.</summary>
         private static string StuffForXmlPath(string s)
         {
-            var head = new Regex("\\bSTUFF\\s*\\(\\s*\\(\\s*SELECT\\s+(DISTINCT\\s+)?(\u0001\\d+\u0002)\\s*[+,]\\s*", I);
+            var head = new Regex("(?<stuff>\\bSTUFF\\s*\\(\\s*)?\\(\\s*SELECT\\s+(DISTINCT\\s+)?(?(stuff)(\u0001\\d+\u0002)\\s*[+,]\\s*|)", I);
             var tail = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?\\s*,\\s*1\\s*,\\s*(\\d+)\\s*,\\s*\u0001\\d+\u0002\\s*\\)", I);
+            // (SELECT expr FROM ... FOR XML PATH('')) without STUFF: the items joined as they are.
+            var plain = new Regex("^\\s*FOR\\s+XML\\s+PATH\\s*\\(\\s*\u0001\\d+\u0002\\s*\\)(\\s*,\\s*TYPE)?\\s*\\)(\\s*\\.\\s*value\\s*\\([^()]*\\))?(?<n>)", I);
             Match m;
             int from = 0;
             while (from < s.Length && (m = head.Match(s, from)).Success)
@@ -391,10 +520,10 @@ namespace Microsoft.Data.SqlClient
                     else if ((c == 'F' || c == 'f') && depth == 0 && fromAt < 0 && Regex.IsMatch(s.Substring(i), @"^FROM\b", I) && (i == 0 || !char.IsLetterOrDigit(s[i - 1]) && s[i - 1] != '_')) fromAt = i;
                     else if ((c == 'F' || c == 'f') && depth == 0 && fromAt >= 0 && Regex.IsMatch(s.Substring(i), @"^FOR\s+XML\b", I)) end = i;
                 }
-                Match t = end < 0 ? Match.Empty : tail.Match(s.Substring(end));
+                Match t = end < 0 ? Match.Empty : (m.Groups["stuff"].Success ? tail : plain).Match(s.Substring(end));
                 if (end < 0 || !t.Success) { from = m.Index + m.Length; continue; }
                 string expr = s.Substring(m.Index + m.Length, fromAt - m.Index - m.Length).Trim(), rest = s.Substring(fromAt, end - fromAt).TrimEnd();
-                string sep = m.Groups[2].Value, from1 = (int.Parse(t.Groups[3].Value) + 1).ToString();
+                string sep = m.Groups["stuff"].Success ? m.Groups[2].Value : "''", from1 = m.Groups["stuff"].Success ? (int.Parse(t.Groups[3].Value) + 1).ToString() : "1";
                 string repl = m.Groups[1].Success || Regex.IsMatch(rest, @"\bGROUP\s+BY\b", I)
                     ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT " + m.Groups[1].Value + expr + " AS tsql_v " + rest + "))"
                     : "(SELECT substr(group_concat(" + sep + " || (" + expr + "), ''), " + from1 + ") " + rest + ")";

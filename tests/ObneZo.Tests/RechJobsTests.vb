@@ -15,6 +15,8 @@ Public Class RechJobsTests
         WfpLocCore.C_Loc.SetLanguage("DE")
         LanviVo.C_SharedData.ID_User = 1
         LanviVo.C_SharedData.ID_ACL = 1
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the printed invoices' report data: this test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
     End Sub
 
     Private Shared Function M(o As Object, n As String) As Object
@@ -48,7 +50,9 @@ Public Class RechJobsTests
     ''' <summary>An invoice of the customer category KUNDE that the user may write, opened with the node's Bearbeiten.</summary>
     Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, N'RE-1', 1, 0)")
+        ' With its customer: an invoice without address is deleted when its form closes (C_Rech.CheckDokument).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 1, N'RE-1', 1, 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
         Dim failure As Exception = Nothing
@@ -220,6 +224,236 @@ Public Class RechJobsTests
         ' 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
         Assert.Equal("120|120|132", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM ANGEBOT_KOPF WHERE ID = 1").Rows(0).ItemArray))
         Assert.Equal("1|12|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM ANGEBOT_MWST").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub Storno_ReleasedInvoice_TheCancellationDocumentIsWritten()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar ' the documents are kept in the database
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 7)")
+        Dim failures As New List(Of Exception)
+        ' The main window's Storno item on the invoice node: the invoice's row selected, the reason asked for.
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falsche Menge"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False), Messages())
+            End Using
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        ' Cancelled with its reason, its printed invoice and the cancellation document stored, its timber released.
+        Dim k = DorlaVex.C_Data.Table("SELECT DATUM_STORNO, ID_USERS_STORNO, BEMERKUNG_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)
+        Assert.False(IsDBNull(k("DATUM_STORNO")))
+        Assert.Equal("1|Falsche Menge", k("ID_USERS_STORNO").ToString & "|" & k("BEMERKUNG_STORNO").ToString)
+        Dim doc = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT, RECH_STORNO_DOKUMENT, RECH_STORNO_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal("RE-1_300.pdf|RE-1_300.pdf", doc("RECH_DOKUMENT").ToString & "|" & doc("RECH_STORNO_DOKUMENT").ToString)
+        Dim storno = Text.Encoding.UTF8.GetString(CType(doc("RECH_STORNO_DOKUMENT_FILE"), Byte()))
+        Assert.Contains("Rechnung Nr.", storno) ' the stored print of the invoice, as cancelled
+        Assert.Contains("02.03.2026", storno)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub StornoUndNeu_ReleasedInvoice_ANewInvoiceTakesItsHeaderAndTimber()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE, BEMERKUNG_EXTERN) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02', N'Los 4')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_FREE (ID_RECH_KOPF, FREITEXT1) VALUES (1, N'Abt. 12')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 7)")
+        Dim failures As New List(Of Exception)
+        ' The main window's Storno & Neu item: the reason asked for, then the invoice cancelled and a new one made from it.
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falscher Preis"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Storno(parent, 1, True, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False), Messages())
+            End Using
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+        ' The new invoice: the header's customer and texts, its free fields, the timber; not released, not cancelled.
+        Dim n = DorlaVex.C_Data.Table("SELECT ID_ADR_KU, BEMERKUNG_EXTERN, DATUM_FREIGABE, DATUM_STORNO FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("1|Los 4", n("ID_ADR_KU").ToString & "|" & n("BEMERKUNG_EXTERN").ToString)
+        Assert.True(IsDBNull(n("DATUM_FREIGABE")) AndAlso IsDBNull(n("DATUM_STORNO")))
+        Assert.Equal("Abt. 12", DorlaVex.C_Data.Table("SELECT FREITEXT1 FROM RECH_KOPF_FREE WHERE ID_RECH_KOPF = 2").Rows(0)(0).ToString)
+        Assert.Equal("2|7", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_RECH_KOPF, ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub Storno_InvoiceNotReleased_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'K', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'RE-1', 1)")
+        Using parent As New Form
+            Assert.False(Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False))
+        End Using
+        Assert.Contains("FE-GL-32", Messages())
+        Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AutomAbrech_FromASoldInvoice_TheForestOwnersSettlementIsMade()
+        ' Invoice 1 (printed) sold entry 1 (10 fm at 80) to the customer; its forest owner has no settlement yet.
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Waldbesitzer', N'WB')",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 10, 10)",
+                       "INSERT INTO RECH_KOPF (ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, DATUM_FREIGABE) VALUES (2, 1, N'R-1', '2026-01-05')",
+                       "INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, DATUM_RECH_DOKUMENT) VALUES (1, '2026-01-05')",
+                       "INSERT INTO RECH_HOLZ (ID_RECH_KOPF, ID_T_ME, MENGE, PREIS_EINH) VALUES (1, 1, 10, 80)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_RECH_HOLZ, ID_HAB) VALUES (1, 1, 1)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failures As New List(Of Exception)
+        ' The settlement as F_Rech's button opens it from invoice 1: the forest owners' category chosen, Neu clicked.
+        Using tm = OnDialog(Of Global.ObneZo.F_Rech_AutomAbrech)(
+            Sub(f)
+                CType(M(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
+                M(f, "gvAbr").FocusedRowHandle = 0
+                Click(f, "bbiNeu")
+            End Sub, failures)
+            Global.ObneZo.C_Rech.RunAutomAbrech(1)
+        End Using
+        If failures.Count > 0 Then Throw New Exception("in the settlement; messages: " & Messages(), failures(0))
+        Dim n = DorlaVex.C_Data.Table("SELECT ID_T_KAT_ADRESS, ID_ADR_KU FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("1|1", n("ID_T_KAT_ADRESS").ToString & "|" & n("ID_ADR_KU").ToString)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB WHERE ID_RECH_KOPF = 2 AND ID_HAB = 1").Rows.Count)
+    End Sub
+
+    ''' <summary>Invoice 1 (a goods line, its payment method) printed as the main window's Seriendruck item
+    ''' runs it on the selected invoice: the invoice ticked, Ausdruck clicked.</summary>
+    Private Sub Seriendruck()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        LanviVo.C_SharedData.PathPrintTempLates = _dir ' the templates offered: the category's own
+        Dim template = IO.Path.Combine(_dir, "R_Rech.repx")
+        IO.File.WriteAllText(template, "<XtraReport />")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_KALK_AUSSCHLIESSEN, IST_AUSGANGSRECHNUNG, TEMPLATE_PATH_STANDART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 0, 1, @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, template)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_RECHNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'RE-NUM', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ZAHLART (KURZ, LANG, FUR_AUSGANGSRECHNUNG) VALUES (N'UE', N'Überweisung', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, DATUM_RECH, NETTOTAGE, ID_T_ZAHLART) VALUES (1, 1, 1, 1, '2026-03-02', 30, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT) VALUES (N'20', 20)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Forstpflanzen', 10, 12, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+        Dim failures As New List(Of Exception)
+        DorlaVex.C_Data.ExecuteSQL("CREATE TABLE #AUTOMAT_ABRECH (ID int PRIMARY KEY)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO #AUTOMAT_ABRECH (ID) VALUES (1)")
+        Using pdf = OnDialog(Of CalneRio.F_ViewerPdf)(Sub(v) v.Refresh(), failures) ' the printed PDF shown, closed
+            Using tm = OnDialog(Of Global.ObneZo.F_Rech_AutomAbrech)(
+                Sub(f)
+                    CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "AUSWAHL", True)
+                    Click(f, "bbiAusdruck")
+                End Sub, failures)
+                Using a As New Global.ObneZo.F_Rech_AutomAbrech
+                    a.Run("DRUCK", 1, 0)
+                End Using
+            End Using
+        End Using
+        DorlaVex.C_Data.ExecuteSQL("DROP TABLE #AUTOMAT_ABRECH")
+        If failures.Count > 0 Then Throw New Exception("in the print; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub Seriendruck_SelectedInvoice_IsNumberedReleasedAndPrinted()
+        Seriendruck()
+        Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, DATUM_FREIGABE FROM RECH_KOPF WHERE ID = 1").Rows(0)
+        Assert.Equal("RE-1", k("NUMMER").ToString)
+        Assert.False(IsDBNull(k("DATUM_FREIGABE")))
+        ' Its print stored, and the printed batch exported (the PDF the viewer shows).
+        Assert.Equal("RE-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)(0).ToString)
+        Assert.Single(IO.Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub Create_XRech_ReleasedInvoice_TheXRechnungIsWrittenValidatedAndStored()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT) VALUES (N'20', 20)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'H87', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_INTER, LANG) VALUES (N'DE', N'Deutschland')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
+        ' The organisation's own address (the seller) and the customer, who takes XRechnungen.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, FIRMA, STRASSE, PLZ, ORT, ID_T_NATIONEN, UID_NUMMER) VALUES (N'1', N'Forstbetrieb Muster', N'Waldweg 1', N'12345', N'Eichstadt', 1, N'DE123456789')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, FIRMA, STRASSE, PLZ, ORT, ID_T_NATIONEN, UID_NUMMER, XRECH_ERHALTEN) VALUES (N'300', N'Sägewerk Beispiel', N'Holzweg 2', N'54321', N'Holzhausen', 1, N'DE987654321', 1)")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET ID_ADR = 1 WHERE ID = 1")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, DATUM_FREIGABE, BRUTTOPREIS) VALUES (1, 1, 2, N'RE-7', 1, '2026-03-02', '2026-03-02', 144)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_ME, ID_T_MWST) VALUES (1, N'Forstpflanzen', 10, 12, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'RE-7_300.pdf')") ' printed
+        ' As the invoice form's XRechnung item makes it (the UBL schema files beside the program).
+        Dim oldDir = Environment.CurrentDirectory, xmlPath As String = ""
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            Using parent As New Form
+                Assert.True(Global.ObneZo.C_Rech.Create_XRech(parent, xmlPath, 1, New ArrayList), Messages())
+            End Using
+        Finally
+            Environment.CurrentDirectory = oldDir
+        End Try
+        Dim doc = DorlaVex.C_Data.Table("SELECT XRECH_DOKUMENT, XRECH_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal("RE-7.xml", doc("XRECH_DOKUMENT").ToString)
+        Dim x = Xml.Linq.XDocument.Load(New IO.MemoryStream(CType(doc("XRECH_DOKUMENT_FILE"), Byte()))).Root
+        Dim b As Xml.Linq.XNamespace = "urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2"
+        Dim a As Xml.Linq.XNamespace = "urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"
+        Assert.Equal("RE-7", x.Element(b + "ID").Value)
+        Assert.Equal("DE987654321", x.Element(a + "AccountingCustomerParty").Descendants(b + "CompanyID").First().Value)
+        Assert.Equal(144D, Decimal.Parse(x.Element(a + "LegalMonetaryTotal").Element(b + "PayableAmount").Value, Globalization.CultureInfo.InvariantCulture))
+        Assert.Equal("Forstpflanzen", x.Element(a + "InvoiceLine").Element(a + "Item").Element(b + "Name").Value)
+    End Sub
+
+    <Fact>
+    Public Sub Storno_WithCancellationInvoice_TheCancellationIsWrittenAndLinked()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        Dim template = IO.Path.Combine(_dir, "R_RechSo.repx")
+        IO.File.WriteAllText(template, "<XtraReport />") ' a layout in XML form: the report class draws it
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'BELEG_FUR_STORNO', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, TEMPLATE_PATH_STANDART) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1, @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 500, template)})
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_RECHNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'ST-NUM', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_RECH, NETTOTAGE, DATUM_FREIGABE) VALUES (1, 1, 1, N'RE-1', 1, '2026-03-02', 30, '2026-03-02')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_FREE (ID_RECH_KOPF) VALUES (1)")
+        Dim failures As New List(Of Exception), done As Boolean
+        Dim kopf As New Timer With {.Interval = 100}
+        AddHandler kopf.Tick, Sub()
+                                  Dim u = Application.OpenForms.Cast(Of Form).SelectMany(Function(x) x.Controls.OfType(Of Global.ObneZo.ucKopf_edit)).FirstOrDefault()
+                                  If u Is Nothing OrElse Not u.Visible Then Exit Sub
+                                  kopf.Stop()
+                                  Try
+                                      Click(u, "bbiSpeichern")
+                                  Catch ex As Exception
+                                      failures.Add(ex)
+                                      u.ParentForm.Dispose()
+                                  End Try
+                              End Sub
+        kopf.Start()
+        Using tm = OnDialog(Of Global.ObneZo.F_VermStornogrund)(
+            Sub(d)
+                M(d, "ucrBemerkungStorno").Value = "Falsche Menge"
+                CType(M(d, "sbYes"), Button).PerformClick()
+            End Sub, failures)
+            Using parent As New Form
+                done = Global.ObneZo.C_Rech.Storno(parent, 1, False, True, New ArrayList, LanviVo.C_Optionen.GetNumber("BELEG_FUR_STORNO") = 1, False)
+            End Using
+        End Using
+        kopf.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in the dialog; messages: " & Messages(), failures(0))
+        Assert.True(done, Messages())
+        ' The invoice cancelled; the cancellation invoice numbered, released and printed, linked to it, itself cancelled.
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+        Dim st = DorlaVex.C_Data.Table("SELECT NUMMER, ID_RECH_KOPF_STORNO_REF, BEMERKUNG_STORNO, DATUM_FREIGABE, DATUM_STORNO FROM RECH_KOPF WHERE ID = 2").Rows(0)
+        Assert.Equal("ST-1|1|Falsche Menge", st("NUMMER").ToString & "|" & st("ID_RECH_KOPF_STORNO_REF").ToString & "|" & st("BEMERKUNG_STORNO").ToString)
+        Assert.False(IsDBNull(st("DATUM_FREIGABE")) OrElse IsDBNull(st("DATUM_STORNO")))
+        Assert.Equal("ST-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_STORNO_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 2").Rows(0)(0).ToString)
     End Sub
 
 End Class
