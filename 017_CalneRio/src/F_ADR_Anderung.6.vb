@@ -15,11 +15,11 @@ Partial Public Class F_ADR_Anderung
         For IntI As Integer = 0 To arlFields.Count - 1
             ' A field stays editable only if its entry at index 3 appears in arlUnlockFileds;
             ' IndexOf returns -1 when it is absent, and every other field is locked.
-            bolLock = (arlUnlockFileds.IndexOf(arlFields.Item(IntI).Item(3)) = -1)
+            bolLock = (arlUnlockFileds.IndexOf(arlFields(IntI)(3)) = -1)
             '-- "cpeHigh" entspricht nicht einem CustomerBaseField und ist ganz normal zu verarbeiten
             '-- csv muss entsprechend erweitert werden
-            If TypeOf arlFields.Item(IntI).Item(0) Is DevExpress.XtraEditors.ColorPickEdit Then
-                clrPick = arlFields.Item(IntI).Item(0)
+            If TypeOf arlFields(IntI)(0) Is DevExpress.XtraEditors.ColorPickEdit Then
+                clrPick = arlFields(IntI)(0)
                 clrPick.Enabled = Not (bolLock)
                 If bolClear Then
                     clrPick.EditValue = Nothing     '-- Color.Empty wird als .NET-Color gewertet
@@ -28,9 +28,9 @@ Partial Public Class F_ADR_Anderung
             Else
                 ' The match is on the exact type name, so a subclass of one of these controls
                 ' falls through to Case Else.
-                Select Case arlFields.Item(IntI).Item(0).GetType.FullName
+                Select Case arlFields(IntI)(0).GetType.FullName
                     Case "ObraBex.ucText"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucText)
+                        With CType(arlFields(IntI)(0), ObraBex.ucText)
                             .ValueLock = bolLock
                             If bolClear Then
                                 .Value = ""
@@ -38,7 +38,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "ObraBex.ucNumber"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucNumber)
+                        With CType(arlFields(IntI)(0), ObraBex.ucNumber)
                             .ValueLock = bolLock
                             If bolClear Then
                                 .Value = ""
@@ -46,7 +46,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "ObraBex.ucRTF"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucRTF)
+                        With CType(arlFields(IntI)(0), ObraBex.ucRTF)
                             .ValueLock = bolLock
                             If bolClear Then
                                 .Value = ""
@@ -54,7 +54,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "ObraBex.ucHelp"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucHelp)
+                        With CType(arlFields(IntI)(0), ObraBex.ucHelp)
                             .ValueLock = bolLock
                             If bolClear Then
                                 .Value = ""
@@ -62,7 +62,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "ObraBex.ucDate"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucDate)
+                        With CType(arlFields(IntI)(0), ObraBex.ucDate)
                             .ValueLock = bolLock
                             If bolClear Then
                                 .Value = ""
@@ -70,7 +70,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "ObraBex.ucCheckbox"
-                        With CType(arlFields.Item(IntI).Item(0), ObraBex.ucCheckbox)
+                        With CType(arlFields(IntI)(0), ObraBex.ucCheckbox)
                             .ValueLock = bolLock
                             If bolClear Then
                                 ' Checkboxes are cleared through ValueChecked rather than Value.
@@ -79,7 +79,7 @@ Partial Public Class F_ADR_Anderung
                         End With
 
                     Case "DevExpress.XtraEditors.Controls.CheckedListBoxItem"
-                        With CType(arlFields.Item(IntI).Item(0), DevExpress.XtraEditors.Controls.CheckedListBoxItem)
+                        With CType(arlFields(IntI)(0), DevExpress.XtraEditors.Controls.CheckedListBoxItem)
                             ' List items have no ValueLock, so Enabled is inverted instead.
                             .Enabled = Not (bolLock)
                             If bolClear Then

@@ -50,7 +50,7 @@ Partial Public Class F_ADR_Anderung
                     Continue For
             End Select
             If Table = "ADR_ZERT" OrElse Table = "ADR_BEITRAEGE" Then Continue For
-            Sets(Table) = IIf(Sets.ContainsKey(Table), Sets(Table) & ", ", "") & Field & " = " & Value
+            Sets(Table) = If(Sets.ContainsKey(Table), Sets(Table) & ", ", "") & Field & " = " & Value
         Next
 
         For Each t In Sets

@@ -188,4 +188,74 @@ Public Class AdrJobs2Tests
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR WHERE ID = 1").Rows(0)(0)))
     End Sub
 
+    ''' <summary>Runs pOpen in a shown window; each step runs once on the first shown form of the type it names (the dialogs that pOpen opens), which the step closes.</summary>
+    Private Function InDialogs(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pSteps As Dictionary(Of String, Action(Of Form))) As Exception
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso pSteps.ContainsKey(x.GetType().Name))
+                               If f Is Nothing Then Exit Sub
+                               Dim st = pSteps(f.GetType().Name)
+                               pSteps.Remove(f.GetType().Name)
+                               Try
+                                   st(f)
+                               Catch ex As Exception
+                                   If failure Is Nothing Then failure = ex
+                                   f.Close()
+                               End Try
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                t.Start()
+                Try
+                    pOpen(main)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                End Try
+                t.Stop()
+                main.Close()
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    ''' <summary>Addresses 1 and 2 of three changed together from the node's action: pColumn's field chosen, given pValue, the change run; the messages shown.</summary>
+    Private Function ChangeTogether(ByVal pColumn As String, ByVal pControl As String, ByVal pValue As String) As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, ORT) VALUES (N'1001', N'FI', N'Fichte', N'Graz'), (N'1002', N'TA', N'Tanne', N'Linz'), (N'1003', N'KI', N'Kiefer', N'Linz')")
+        Dim id = CStr(WfpNGgen.C_Gen.GetGenID(WfpNGgen.C_Gen.FillModuleColumns("ADR", ""), "ADR", pColumn))
+        Dim failure = InDialogs(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Aktion(m, "ADR_KUNDE_ADR_SERVICE", "1, 2"),
+            New Dictionary(Of String, Action(Of Form)) From {
+            {"F_ColumnSelect", Sub(f)
+                                   Dim uc = Field(Of Object)(f, "UcColumnSelect1")
+                                   Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(uc, "tlFields")
+                                   tl.Selection.Clear()
+                                   tl.Selection.Add(tl.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().SelectMany(Function(n) {n}.Concat(n.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode))).First(Function(n) CStr(n.Tag) = "GENCOL" & id))
+                                   Field(Of DevExpress.XtraEditors.SimpleButton)(uc, "bAppendSelected").PerformClick()
+                                   Click(f, "bbiSpeichern")
+                               End Sub},
+            {"F_ADR_Anderung", Sub(f)
+                                   Field(Of Object)(f, pControl).Value = pValue
+                                   Click(f, "bbiAnderung")
+                                   f.Close()
+                               End Sub}})
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Return Messages()
+    End Function
+
+    <Fact>
+    Public Sub SelectedAddresses_OneFieldChangedTogether()
+        Assert.Contains("IN-AD-07", ChangeTogether("ADR.ORT", "uctORT", "Wien"))
+        Assert.Equal("Wien,Wien,Linz", String.Join(",", DorlaVex.C_Data.Table("SELECT ORT FROM ADR ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub SelectedAddresses_RequiredFieldEmptied_IsRefused()
+        Dim shown = ChangeTogether("ADR.KURZBEZEICHNUNG", "uctKurzbezeichnung", "")
+        Assert.Contains("FE-GL-49", shown)
+        Assert.DoesNotContain("IN-AD-07", shown)
+        Assert.Equal("FI,TA,KI", String.Join(",", DorlaVex.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
 End Class

@@ -1,0 +1,5 @@
+-- wfp_ADR_GEBUHREN_FBG_SEL @ID_ADR: the address's fees (017 F_ADR_Anderung's fee tab; none for ID_ADR 0).
+SELECT ID, ID_ADR, NAME, KENNZEICHEN, WERT
+FROM ADR_GEBUHREN_FBG
+WHERE ID_ADR = @ID_ADR
+ORDER BY ID
