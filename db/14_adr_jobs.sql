@@ -29,3 +29,9 @@ CREATE TABLE ADR_GEBUHREN_FBG (
     DATUM_ANDERUNG DATETIME NULL
 )
 GO
+-- F_Adresse_Suchen (the address search of the address pickers): the search list's forest-owner columns
+-- (027 C_Gen_ADR columns 59 and 60, read from ADR).
+ALTER TABLE ADR ADD IST_BANKEINZUG_BEITRAG BIT NULL
+GO
+ALTER TABLE ADR ADD IST_RECHNUNG_BEITRAG BIT NULL
+GO

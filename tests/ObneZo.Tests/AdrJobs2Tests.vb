@@ -258,4 +258,40 @@ Public Class AdrJobs2Tests
         Assert.Equal("FI,TA,KI", String.Join(",", DorlaVex.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub ContactPicker_FindsTheAddressByName()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1), (N'1002', N'TA', N'Tanne', N'Karl', 1), (N'1003', N'KI', N'Kiefer', N'Eva', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1), (3, 1)")
+        Dim found As String = ""
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim ansprech = Tab(f, "xtpAnsprech")
+                Click(ansprech, "bbiNeu")
+                Dim picker = Field(Of ObraBex.ucHelp)(ansprech, "uchAdrAnspP")
+                ' The search window: the name typed into its find panel, the one row left chosen.
+                Dim t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       Dim s = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault(Function(x) x.Visible)
+                                       If s Is Nothing Then Exit Sub
+                                       t.Stop()
+                                       Try
+                                           Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse")
+                                           gv.FindFilterText = "tanne"
+                                           found = gv.DataRowCount & ":" & CType(gv.GetRow(gv.FocusedRowHandle), CalneRio.AddressItemSuchen).NAME
+                                           Click(s, "bbiAuswahl")
+                                       Catch ex As Exception
+                                           found = ex.ToString
+                                       End Try
+                                       s.Close()
+                                   End Sub
+                t.Start()
+                GetType(ObraBex.ucHelp).GetMethod("PressCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picker, Nothing)
+                t.Dispose()
+                Assert.Equal("1:Tanne", found)
+                Assert.Equal("2", picker.ValueID)
+                Click(ansprech, "bbiAbbrechen")
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+    End Sub
+
 End Class

@@ -49,7 +49,7 @@ namespace DevExpress.Utils.MVVM
         {
             get
             {
-                if (viewModel == null && ViewModelType != null) Attach(Activator.CreateInstance(ViewModelType));
+                if (viewModel == null && ViewModelType != null) Attach(DevExpress.Mvvm.POCO.PocoViewModel.Create(ViewModelType));
                 return viewModel;
             }
         }

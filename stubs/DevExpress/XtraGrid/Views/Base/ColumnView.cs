@@ -61,10 +61,41 @@ namespace DevExpress.XtraGrid.Views.Base
             EndUpdate();
         }
 
-        // Rows: a row handle is the index of the row in the DataSource's list.
+        // Rows: a row handle is the index of the row in the DataSource's list (in the rows the find text leaves).
         internal IList DataList
         {
-            get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : System.Windows.Forms.ListBindingHelper.GetList(src) as IList; }
+            get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : FindRows(System.Windows.Forms.ListBindingHelper.GetList(src) as IList, src); }
+        }
+
+        /// <summary>The find panel's text (GridView.FindFilterText); empty: every row.</summary>
+        internal virtual string FindText { get { return ""; } }
+        IList findList, findRows;
+        int findCount;
+        string findKey;
+        /// <summary>The rows whose visible columns hold every word of the find text (case ignored), as the find panel leaves them.</summary>
+        IList FindRows(IList list, object src)
+        {
+            string text = FindText;
+            if (list == null || string.IsNullOrWhiteSpace(text)) return list;
+            if (ReferenceEquals(list, findList) && list.Count == findCount && text == findKey) return findRows;
+            PropertyDescriptorCollection props = System.Windows.Forms.ListBindingHelper.GetListItemProperties(src);
+            var cols = Columns.Where(c => c.Visible).Select(c => props.Find(c.FieldName, true)).Where(p => p != null).ToList();
+            string[] words = text.Split((char[])null, StringSplitOptions.RemoveEmptyEntries);
+            var rows = new ArrayList();
+            foreach (object item in list)
+                if (words.All(w => cols.Any(p => (Convert.ToString(p.GetValue(item)) ?? "").IndexOf(w, StringComparison.OrdinalIgnoreCase) >= 0))) rows.Add(item);
+            findList = list; findCount = list.Count; findKey = text; findRows = rows;
+            return rows;
+        }
+        /// <summary>The find text changed: the rows are others; when another row object stands at the focused handle, the focus moved to it.</summary>
+        internal void OnFindTextChanged(object focusedBefore)
+        {
+            findList = null; LayoutChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty);
+            if (ReferenceEquals(focusedBefore, GetFocusedRow())) return;
+            int h = FocusedRowHandle;
+            FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(h, h));
+            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(h, GetRow(h)));
+            OnFocusedRowSelection();
         }
         public new int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
         public int DataRowCount { get { return RowCount; } }
@@ -244,8 +275,11 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (GridControl != null) GridControl.FocusRow(value);
                 if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, value));
                 FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(value, GetRow(value)));
+                OnFocusedRowSelection();
             }
         }
+        /// <summary>The focus moved; where the focused row is the selection (GridView without multi-select), the selection changed.</summary>
+        protected virtual void OnFocusedRowSelection() { }
         /// <summary>No row is focused (InvalidRowHandle); focusing a row afterwards raises FocusedRowChanged again.</summary>
         public void FocusInvalidRow()
         {
@@ -254,6 +288,7 @@ namespace DevExpress.XtraGrid.Views.Base
             focusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
             if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, focusedRowHandle));
             FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(focusedRowHandle, null));
+            OnFocusedRowSelection();
         }
         public event FocusedRowObjectChangedEventHandler FocusedRowObjectChanged;
         public event DevExpress.Data.SelectionChangedEventHandler SelectionChanged;

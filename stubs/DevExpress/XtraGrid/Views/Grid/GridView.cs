@@ -46,9 +46,10 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool IsFindPanelVisible { get; private set; }
         public void ShowFindPanel() { IsFindPanelVisible = true; }
         public void HideFindPanel() { IsFindPanelVisible = false; }
-        /// <summary>The find panel's text; kept, the rows are not filtered by it.</summary>
+        /// <summary>The find panel's text: the view shows the rows whose visible columns hold each of its words.</summary>
         public string FindFilterText { get { return findFilterText; } set { ApplyFindFilter(value); } }
-        public void ApplyFindFilter(string text) { findFilterText = text ?? ""; LayoutChanged(); }
+        public void ApplyFindFilter(string text) { if (findFilterText == (text ?? "")) return; object before = GetFocusedRow(); findFilterText = text ?? ""; OnFindTextChanged(before); }
+        internal override string FindText { get { return findFilterText; } }
 
         public void ClearGrouping() { BeginUpdate(); foreach (var c in Columns) c.GroupIndex = -1; EndUpdate(); }
         public void BestFitColumns() { BestFitColumns(false); }
@@ -77,6 +78,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!IsValidRowHandle(rowHandle)) return;
             if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
+        protected override void OnFocusedRowSelection() { if (!OptionsSelection.MultiSelect) RaiseSelectionChanged(); }
         public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
