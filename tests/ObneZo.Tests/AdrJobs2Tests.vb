@@ -294,4 +294,82 @@ Public Class AdrJobs2Tests
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
     End Sub
 
+    ''' <summary>Runs pOpen, which shows a modal T; pStep runs on it once it is shown, then it is closed. What pStep threw, as text.</summary>
+    Private Shared Function WhenShown(Of T As Form)(ByVal pOpen As Action, ByVal pStep As Action(Of T)) As String
+        Dim failed As String = ""
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim w = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If w Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pStep(w)
+                                Catch ex As Exception
+                                    failed = ex.ToString
+                                    Click(w, "bbiAbbrechen") ' out of the edit mode, which keeps the window open
+                                End Try
+                                w.Close()
+                            End Sub
+        tm.Start()
+        pOpen()
+        tm.Dispose()
+        Return failed
+    End Function
+
+    ''' <summary>The address's web users window (the address tab's bbiWebBenutzer): pStep on it.</summary>
+    Private Function InWebUsers(ByVal pStep As Action(Of CalneRio.F_WEB_Benutzer)) As Exception
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET LANG = N'Zentrale' WHERE ID = 1") ' the organisation unit's name, as its form gives it
+        Return InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim adr = Tab(f, "xtpAdresse")
+                Dim failed = WhenShown(Of CalneRio.F_WEB_Benutzer)(Sub() Click(adr, "bbiWebBenutzer"), pStep)
+                Assert.True(failed = "", failed)
+            End Sub)
+    End Function
+
+    Private Shared Sub NewWebUser(w As CalneRio.F_WEB_Benutzer, pName As String)
+        Click(w, "bbiNeu")
+        Field(Of ObraBex.ucText)(w, "uctUSERNAME").Value = pName
+        Field(Of ObraBex.ucText)(w, "uctEmail").Value = "anna@fichte.example"
+        Field(Of ObraBex.ucText)(w, "uctPassword").Value = "Wald-2026-Fichte"
+        Field(Of ObraBex.ucHelp)(w, "uchACL").ValueFillByID("1") ' the organisation unit the user picks
+        Click(w, "bbiSpeichern")
+    End Sub
+
+    <Fact>
+    Public Sub WebUser_CreatedChangedAndLocked()
+        Dim failure = InWebUsers(Sub(w)
+                                     NewWebUser(w, "afichte")
+                                     Dim shown = Messages()
+                                     Assert.True(shown = "", shown)
+                                     ' The user changed and locked.
+                                     Click(w, "bbiBearbeiten")
+                                     Field(Of ObraBex.ucText)(w, "uctEmail").Value = "a.fichte@wald.example"
+                                     Field(Of ObraBex.ucCheckbox)(w, "uccLOCKED").ValueChecked = True
+                                     Click(w, "bbiSpeichern")
+                                     shown = Messages()
+                                     Assert.True(shown = "", shown)
+                                 End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim r = DorlaVex.C_Data.Table("SELECT USERNAME, EMAIL, IS_LOCKED, ID_ADR, PASSWORD_VERSION, PASSWORD FROM WEB_USERS").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("afichte|a.fichte@wald.example|True|1|2", String.Join("|", r("USERNAME"), r("EMAIL"), CBool(r("IS_LOCKED")), r("ID_ADR"), r("PASSWORD_VERSION")))
+        Assert.NotEqual("Wald-2026-Fichte", r("PASSWORD").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WebUser_TakenUserName_IsRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WEB_USERS (USERNAME, EMAIL) VALUES (N'afichte', N'other@wald.example')")
+        Dim refused As String = ""
+        Dim failure = InWebUsers(Sub(w)
+                                     NewWebUser(w, "afichte")
+                                     refused = Messages()
+                                     Click(w, "bbiAbbrechen")
+                                 End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-06", refused)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM WEB_USERS").Rows(0)(0)))
+    End Sub
+
 End Class
