@@ -75,3 +75,12 @@ ALTER TABLE WEB_USERS ADD IST_BEREITSTELLUNGEN BIT NOT NULL DEFAULT 0
 GO
 ALTER TABLE WEB_USERS ADD IST_FAHRERVERWALTUNG BIT NOT NULL DEFAULT 0
 GO
+-- The main window's bbiLogistikUsersUnlock (an address node, with the logistics module): the logistics app's service
+-- logins of the addresses, unlocked with their failed-login count reset.
+CREATE TABLE LOG_NG_SERVICE (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID_ADR INT NULL,
+    UNZULASSIG BIT NOT NULL DEFAULT 0,
+    ANZAHL_FEHLGESCHLAGENE_LOGINS INT NOT NULL DEFAULT 0
+)
+GO

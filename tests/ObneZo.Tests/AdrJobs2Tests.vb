@@ -373,3 +373,26 @@ Public Class AdrJobs2Tests
     End Sub
 
 End Class
+
+''' <summary>Address jobs (issue 21) of the main window's ribbon, behind the licence check as the main window is opened.</summary>
+Public Class AdrJobs2MainWindowTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-adrjobs2-main-")
+    End Sub
+
+    <Fact>
+    Public Sub LogisticsAppUsers_OfTheSelectedAddresses_Unlocked()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZBEZEICHNUNG, NAME) VALUES (N'Huber', N'Huber'), (N'Maier', N'Maier')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LOG_NG_SERVICE (ID_ADR, UNZULASSIG, ANZAHL_FEHLGESCHLAGENE_LOGINS) VALUES (1, 1, 5), (2, 1, 3), (99, 1, 4)")
+        Dim failures = InMainWindow(Function(f)
+                                        NetJobsTests.ClickInNode(f, "ADR_ALL", "bbiLogistikUsersUnlock")
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Contains("IN-GL-50", Messages())
+        Assert.Equal("1:0:0,2:0:0,99:1:4", String.Join(",", DorlaVex.C_Data.Table("SELECT ID_ADR, UNZULASSIG, ANZAHL_FEHLGESCHLAGENE_LOGINS FROM LOG_NG_SERVICE ORDER BY ID_ADR").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & If(CBool(r(1)), 1, 0) & ":" & r(2).ToString)))
+    End Sub
+
+End Class

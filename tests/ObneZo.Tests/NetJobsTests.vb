@@ -121,7 +121,7 @@ Public Class NetJobsTests
     End Function
 
     ''' <summary>Focuses the node pTag of the navigation, selects every row of its grid and clicks the ribbon item pItem.</summary>
-    Private Sub ClickInNode(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pTag As String, ByVal pItem As String)
+    Friend Shared Sub ClickInNode(ByVal f As Global.ObneZo.F_Main_Ribb, ByVal pTag As String, ByVal pItem As String)
         Dim nbc = DirectCast(Member(f, "nbc"), DevExpress.XtraNavBar.NavBarControl)
         For Each g As DevExpress.XtraNavBar.NavBarGroup In nbc.Groups
             If g.ControlContainer Is Nothing OrElse g.ControlContainer.Controls.Count = 0 Then Continue For
