@@ -188,4 +188,211 @@ Public Class AdrJobs2Tests
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR WHERE ID = 1").Rows(0)(0)))
     End Sub
 
+    ''' <summary>Runs pOpen in a shown window; each step runs once on the first shown form of the type it names (the dialogs that pOpen opens), which the step closes.</summary>
+    Private Function InDialogs(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pSteps As Dictionary(Of String, Action(Of Form))) As Exception
+        Dim failure As Exception = Nothing
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso pSteps.ContainsKey(x.GetType().Name))
+                               If f Is Nothing Then Exit Sub
+                               Dim st = pSteps(f.GetType().Name)
+                               pSteps.Remove(f.GetType().Name)
+                               Try
+                                   st(f)
+                               Catch ex As Exception
+                                   If failure Is Nothing Then failure = ex
+                                   f.Close()
+                               End Try
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                t.Start()
+                Try
+                    pOpen(main)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                End Try
+                t.Stop()
+                main.Close()
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    ''' <summary>Addresses 1 and 2 of three changed together from the node's action: pColumn's field chosen, given pValue, the change run; the messages shown.</summary>
+    Private Function ChangeTogether(ByVal pColumn As String, ByVal pControl As String, ByVal pValue As String) As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, ORT) VALUES (N'1001', N'FI', N'Fichte', N'Graz'), (N'1002', N'TA', N'Tanne', N'Linz'), (N'1003', N'KI', N'Kiefer', N'Linz')")
+        Dim id = CStr(WfpNGgen.C_Gen.GetGenID(WfpNGgen.C_Gen.FillModuleColumns("ADR", ""), "ADR", pColumn))
+        Dim failure = InDialogs(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Aktion(m, "ADR_KUNDE_ADR_SERVICE", "1, 2"),
+            New Dictionary(Of String, Action(Of Form)) From {
+            {"F_ColumnSelect", Sub(f)
+                                   Dim uc = Field(Of Object)(f, "UcColumnSelect1")
+                                   Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(uc, "tlFields")
+                                   tl.Selection.Clear()
+                                   tl.Selection.Add(tl.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().SelectMany(Function(n) {n}.Concat(n.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode))).First(Function(n) CStr(n.Tag) = "GENCOL" & id))
+                                   Field(Of DevExpress.XtraEditors.SimpleButton)(uc, "bAppendSelected").PerformClick()
+                                   Click(f, "bbiSpeichern")
+                               End Sub},
+            {"F_ADR_Anderung", Sub(f)
+                                   Field(Of Object)(f, pControl).Value = pValue
+                                   Click(f, "bbiAnderung")
+                                   f.Close()
+                               End Sub}})
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Return Messages()
+    End Function
+
+    <Fact>
+    Public Sub SelectedAddresses_OneFieldChangedTogether()
+        Assert.Contains("IN-AD-07", ChangeTogether("ADR.ORT", "uctORT", "Wien"))
+        Assert.Equal("Wien,Wien,Linz", String.Join(",", DorlaVex.C_Data.Table("SELECT ORT FROM ADR ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub SelectedAddresses_RequiredFieldEmptied_IsRefused()
+        Dim shown = ChangeTogether("ADR.KURZBEZEICHNUNG", "uctKurzbezeichnung", "")
+        Assert.Contains("FE-GL-49", shown)
+        Assert.DoesNotContain("IN-AD-07", shown)
+        Assert.Equal("FI,TA,KI", String.Join(",", DorlaVex.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub ContactPicker_FindsTheAddressByName()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1), (N'1002', N'TA', N'Tanne', N'Karl', 1), (N'1003', N'KI', N'Kiefer', N'Eva', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1), (3, 1)")
+        Dim found As String = ""
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim ansprech = Tab(f, "xtpAnsprech")
+                Click(ansprech, "bbiNeu")
+                Dim picker = Field(Of ObraBex.ucHelp)(ansprech, "uchAdrAnspP")
+                ' The search window: the name typed into its find panel, the one row left chosen.
+                Dim t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       Dim s = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault(Function(x) x.Visible)
+                                       If s Is Nothing Then Exit Sub
+                                       t.Stop()
+                                       Try
+                                           Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse")
+                                           gv.FindFilterText = "tanne"
+                                           found = gv.DataRowCount & ":" & CType(gv.GetRow(gv.FocusedRowHandle), CalneRio.AddressItemSuchen).NAME
+                                           Click(s, "bbiAuswahl")
+                                       Catch ex As Exception
+                                           found = ex.ToString
+                                       End Try
+                                       s.Close()
+                                   End Sub
+                t.Start()
+                GetType(ObraBex.ucHelp).GetMethod("PressCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picker, Nothing)
+                t.Dispose()
+                Assert.Equal("1:Tanne", found)
+                Assert.Equal("2", picker.ValueID)
+                Click(ansprech, "bbiAbbrechen")
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+    End Sub
+
+    ''' <summary>Runs pOpen, which shows a modal T; pStep runs on it once it is shown, then it is closed. What pStep threw, as text.</summary>
+    Private Shared Function WhenShown(Of T As Form)(ByVal pOpen As Action, ByVal pStep As Action(Of T)) As String
+        Dim failed As String = ""
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim w = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If w Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pStep(w)
+                                Catch ex As Exception
+                                    failed = ex.ToString
+                                    Click(w, "bbiAbbrechen") ' out of the edit mode, which keeps the window open
+                                End Try
+                                w.Close()
+                            End Sub
+        tm.Start()
+        pOpen()
+        tm.Dispose()
+        Return failed
+    End Function
+
+    ''' <summary>The address's web users window (the address tab's bbiWebBenutzer): pStep on it.</summary>
+    Private Function InWebUsers(ByVal pStep As Action(Of CalneRio.F_WEB_Benutzer)) As Exception
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET LANG = N'Zentrale' WHERE ID = 1") ' the organisation unit's name, as its form gives it
+        Return InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim adr = Tab(f, "xtpAdresse")
+                Dim failed = WhenShown(Of CalneRio.F_WEB_Benutzer)(Sub() Click(adr, "bbiWebBenutzer"), pStep)
+                Assert.True(failed = "", failed)
+            End Sub)
+    End Function
+
+    Private Shared Sub NewWebUser(w As CalneRio.F_WEB_Benutzer, pName As String)
+        Click(w, "bbiNeu")
+        Field(Of ObraBex.ucText)(w, "uctUSERNAME").Value = pName
+        Field(Of ObraBex.ucText)(w, "uctEmail").Value = "anna@fichte.example"
+        Field(Of ObraBex.ucText)(w, "uctPassword").Value = "Wald-2026-Fichte"
+        Field(Of ObraBex.ucHelp)(w, "uchACL").ValueFillByID("1") ' the organisation unit the user picks
+        Click(w, "bbiSpeichern")
+    End Sub
+
+    <Fact>
+    Public Sub WebUser_CreatedChangedAndLocked()
+        Dim failure = InWebUsers(Sub(w)
+                                     NewWebUser(w, "afichte")
+                                     Dim shown = Messages()
+                                     Assert.True(shown = "", shown)
+                                     ' The user changed and locked.
+                                     Click(w, "bbiBearbeiten")
+                                     Field(Of ObraBex.ucText)(w, "uctEmail").Value = "a.fichte@wald.example"
+                                     Field(Of ObraBex.ucCheckbox)(w, "uccLOCKED").ValueChecked = True
+                                     Click(w, "bbiSpeichern")
+                                     shown = Messages()
+                                     Assert.True(shown = "", shown)
+                                 End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim r = DorlaVex.C_Data.Table("SELECT USERNAME, EMAIL, IS_LOCKED, ID_ADR, PASSWORD_VERSION, PASSWORD FROM WEB_USERS").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("afichte|a.fichte@wald.example|True|1|2", String.Join("|", r("USERNAME"), r("EMAIL"), CBool(r("IS_LOCKED")), r("ID_ADR"), r("PASSWORD_VERSION")))
+        Assert.NotEqual("Wald-2026-Fichte", r("PASSWORD").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WebUser_TakenUserName_IsRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WEB_USERS (USERNAME, EMAIL) VALUES (N'afichte', N'other@wald.example')")
+        Dim refused As String = ""
+        Dim failure = InWebUsers(Sub(w)
+                                     NewWebUser(w, "afichte")
+                                     refused = Messages()
+                                     Click(w, "bbiAbbrechen")
+                                 End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-06", refused)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM WEB_USERS").Rows(0)(0)))
+    End Sub
+
+End Class
+
+''' <summary>Address jobs (issue 21) of the main window's ribbon, behind the licence check as the main window is opened.</summary>
+Public Class AdrJobs2MainWindowTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-adrjobs2-main-")
+    End Sub
+
+    <Fact>
+    Public Sub LogisticsAppUsers_OfTheSelectedAddresses_Unlocked()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZBEZEICHNUNG, NAME) VALUES (N'Huber', N'Huber'), (N'Maier', N'Maier')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LOG_NG_SERVICE (ID_ADR, UNZULASSIG, ANZAHL_FEHLGESCHLAGENE_LOGINS) VALUES (1, 1, 5), (2, 1, 3), (99, 1, 4)")
+        Dim failures = InMainWindow(Function(f)
+                                        NetJobsTests.ClickInNode(f, "ADR_ALL", "bbiLogistikUsersUnlock")
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Contains("IN-GL-50", Messages())
+        Assert.Equal("1:0:0,2:0:0,99:1:4", String.Join(",", DorlaVex.C_Data.Table("SELECT ID_ADR, UNZULASSIG, ANZAHL_FEHLGESCHLAGENE_LOGINS FROM LOG_NG_SERVICE ORDER BY ID_ADR").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & If(CBool(r(1)), 1, 0) & ":" & r(2).ToString)))
+    End Sub
+
 End Class
