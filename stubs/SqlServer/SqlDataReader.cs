@@ -73,12 +73,13 @@ namespace Microsoft.Data.SqlClient
                 _bits = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
                 foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bCAST\s*\((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!))\s+AS\s+bit\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
                     _bits.Add(m.Groups[1].Value);
-                // ISNULL(table.column, 0) [AS] name has the column's type: a BIT column reads as bit.
-                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bIFNULL\s*\(\s*(\w+)\.(\w+)\s*,\s*[01]\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                // ISNULL(table.column, 0) [AS] name has the column's type: a BIT column reads as bit (a bare column: of the first table after FROM).
+                string from = Regex.Match(_cmd.CommandText ?? "", @"\bFROM\s+(\w+)", RegexOptions.IgnoreCase).Groups[1].Value;
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bIFNULL\s*\(\s*(?:(\w+)\.)?(\w+)\s*,\s*[01]\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
                     using (var q = _cmd.Connection.CreateCommand())
                     {
                         q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) = 'BIT'";
-                        q.Parameters.AddWithValue("@t", m.Groups[1].Value);
+                        q.Parameters.AddWithValue("@t", m.Groups[1].Success ? m.Groups[1].Value : from);
                         q.Parameters.AddWithValue("@c", m.Groups[2].Value);
                         if (q.ExecuteScalar() != null) _bits.Add(m.Groups[3].Value);
                     }

@@ -363,4 +363,36 @@ Public Class SettingsJobsTests
         Assert.Equal("Kiefer", DorlaVex.C_Data.Table("SELECT LANG FROM T_HOLZART WHERE KURZ = N'KI'").Rows.Cast(Of DataRow).Single()(0).ToString)
     End Sub
 
+    <Fact>
+    Public Sub News_WrittenForAnAudience_IsShownAtTheNextLogin_ATextlessOneRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NEWS_TARGETS (KURZ, LANG, TYP, LDNR) VALUES (N'ALLE', N'Alle Nutzer', N'all', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NEWS_KAT (KURZ, LANG, TYP, LDNR, STANDART) VALUES (N'INFO', N'Information', N'INFO', 1, 1)")
+        Dim refused As String = "", shown As New List(Of String)
+        Dim failure = OnForm(Of Global.ObneZo.F_NewsEdit)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "NEWS_CONFIG", False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                Field(Of Object)(f, "uctTitel").Value = "Neue Preisliste"
+                Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(f, "clbTarget").SetItemChecked(0, True)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick() ' no text: refused
+                refused = Messages()
+                Field(Of Object)(f, "ucrText").Value = "Ab Januar gilt die neue Preisliste."
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM NEWS_TARGETS").Rows(0)(0)))
+        ' The next login (F_Login after the user's check) shows the unread news; marked read, the one after shows none.
+        failure = OnForm(Of Global.ObneZo.F_News)(
+            Sub(host) Global.ObneZo.C_News.ShowNewsInfo(True),
+            Sub(f)
+                shown.AddRange(CType(Field(Of DevExpress.XtraGrid.GridControl)(f, "gcNews").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("TITEL").ToString))
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiMarkAsRead").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the news", failure)
+        Assert.Equal({"Neue Preisliste"}, shown.ToArray)
+        Global.ObneZo.C_News.ShowNewsInfo(True) ' nothing unread: no form (a modal one would stay open here)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM NEWS_GELESEN WHERE ID_USERS = 1 AND APP = N'NG'").Rows(0)(0)))
+    End Sub
+
 End Class
