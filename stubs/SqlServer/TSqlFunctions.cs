@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateSum), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -55,6 +55,8 @@ namespace Microsoft.Data.SqlClient
                     case "smalldatetime":
                         var d = ToDate(v);
                         if (d == null) throw new FormatException("Conversion failed when converting date and/or time from character string.");
+                        // A time alone is that time of 1900-01-01, SQL Server's day 0.
+                        if (v is string && System.Text.RegularExpressions.Regex.IsMatch((string)v, @"^\s*\d{1,2}:\d{2}(:\d{2})?\s*$")) d = new DateTime(1900, 1, 1) + d.Value.TimeOfDay;
                         return (type == "date" ? d.Value.Date : d.Value).ToString(DateFormat, CultureInfo.InvariantCulture);
                     case "int": case "bigint": case "smallint": case "tinyint": case "bit":
                         return Convert.ToInt64(Convert.ToDecimal(v, CultureInfo.InvariantCulture));
@@ -101,6 +103,18 @@ namespace Microsoft.Data.SqlClient
                 var d = ToDate(args[2]);
                 if (d == null || args[1] is DBNull) return DBNull.Value;
                 return Add(Text(args[0]), Convert.ToInt64(args[1]), d.Value).ToString(DateFormat, CultureInfo.InvariantCulture);
+            }
+        }
+
+        /// <summary>tsql_datesum(a, b): T-SQL's datetime + datetime, b counted from 1900-01-01 (day 0).</summary>
+        [SqliteFunction(Name = "tsql_datesum", Arguments = 2, FuncType = FunctionType.Scalar)]
+        private sealed class DateSum : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                var a = ToDate(args[0]); var b = ToDate(args[1]);
+                if (a == null || b == null) return DBNull.Value;
+                return (a.Value + (b.Value - new DateTime(1900, 1, 1))).ToString(DateFormat, CultureInfo.InvariantCulture);
             }
         }
 

@@ -395,4 +395,29 @@ Public Class SettingsJobsTests
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM NEWS_GELESEN WHERE ID_USERS = 1 AND APP = N'NG'").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub ScheduledJob_SavedWithItsFirstRunAndInterval_WithoutAFirstRunRefused()
+        Dim refused As String = "", listed As String = ""
+        Dim failure = OnForm(Of CalneRio.F_A_GEPLANTE_AUFGABEN)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GEPLANTE", False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                Field(Of Object)(f, "ucrSQL").Value = "UPDATE ADR SET ORT = N'Bonn' WHERE ORT IS NULL"
+                Field(Of Object)(f, "ucnMinuten").Value = "30"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick() ' no first run: refused
+                refused = Messages()
+                Field(Of DevExpress.XtraEditors.DateEdit)(f, "deErste").EditValue = New Date(2026, 12, 31)
+                Field(Of DevExpress.XtraEditors.TimeEdit)(f, "teErste").EditValue = New Date(2026, 12, 31, 22, 30, 0)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                listed = CType(Field(Of DevExpress.XtraGrid.GridControl)(f, "gcGepAufgaben").DataSource, DataTable).Rows(0)("NACHSTE_AUSFUHRUNG").ToString
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GL-49", refused)
+        Dim job = DorlaVex.C_Data.Table("SELECT SQL_COMMAND, ERSTE_AUSFUHRUNG, MINUTES FROM GEPLANTE_AUFGABEN").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("UPDATE ADR SET ORT = N'Bonn' WHERE ORT IS NULL", job("SQL_COMMAND").ToString)
+        Assert.Equal(New Date(2026, 12, 31, 22, 30, 0), CDate(job("ERSTE_AUSFUHRUNG")))
+        Assert.Equal(30, CInt(job("MINUTES")))
+        Assert.Equal(New Date(2026, 12, 31, 22, 30, 0), CDate(listed)) ' not run yet: the first run is the next
+    End Sub
+
 End Class
