@@ -122,7 +122,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
             s = Regex.Replace(s, @"\bCONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_convert('$1',", I);
             // CAST(x AS date/datetime): the date CONVERT gives; such a datetime + a CONVERTed time adds as SQL Server's datetimes do.
-            s = Regex.Replace(s, @"\bCAST\s*\((?<x>(?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\s+AS\s+(?<t>date|datetime|datetime2|smalldatetime)\s*\)", "tsql_convert('${t}',${x})", I);
+            for (string was = null; was != s; ) { was = s; s = Regex.Replace(s, @"\bCAST\s*\((?<x>(?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\s+AS\s+(?<t>date|datetime|datetime2|smalldatetime)\s*\)", "tsql_convert('${t}',${x})", I); }
             s = Regex.Replace(s, @"(?<a>tsql_convert\s*\('(?:date|datetime)'(?:[^()]|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*\+\s*(?<b>tsql_convert\s*\('datetime'(?:[^()]|\((?<e>)|\)(?<-e>))*(?(e)(?!))\))", "tsql_datesum(${a},${b})", I);
             s = Regex.Replace(s, @"\b(DATEADD|DATEDIFF|DATEPART)\s*\(\s*([A-Za-z_]+)\s*,", m => "tsql_" + m.Groups[1].Value.ToLowerInvariant() + "('" + m.Groups[2].Value + "',", I);
             s = Regex.Replace(s, @"\b(YEAR|MONTH|DAY)\s*\(", m => "tsql_datepart('" + m.Groups[1].Value + "',", I);
