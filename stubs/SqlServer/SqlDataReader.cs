@@ -38,7 +38,7 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
+        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -51,6 +51,7 @@ namespace Microsoft.Data.SqlClient
         {
             object v = _r.GetValue(ordinal);
             if (v is long b && IsBit(ordinal)) return b != 0;
+            if ((v is double || v is long) && Numeric(ordinal)) return Convert.ToDecimal(v);
             return v is long l && l >= int.MinValue && l <= int.MaxValue && Narrow(ordinal) ? (object)(int)l : v;
         }
         public override int GetValues(object[] values)
@@ -64,6 +65,23 @@ namespace Microsoft.Data.SqlClient
         // integers for its INTEGER (identity) columns and for expressions: those read as Int32 here, a declared BIGINT stays Int64.
         private bool Narrow(int ordinal) =>
             _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
+        // SQL Server reads an expression over DECIMAL columns or with a decimal literal (CASE ... THEN 0.01, SUM(col), col * 2) as
+        // numeric (Decimal); SQLite gives a REAL for it: an expression's (undeclared) column of REAL reads as Decimal here. A
+        // declared FLOAT or REAL column stays as it is. CAST(... AS NUMERIC|DECIMAL) [AS] name reads as Decimal, whole numbers too.
+        private HashSet<string> _decs;
+        private bool Numeric(int ordinal)
+        {
+            Type t = _r.GetFieldType(ordinal);
+            if (t != typeof(double) && t != typeof(long) || !string.IsNullOrEmpty(_r.GetDataTypeName(ordinal))) return false;
+            if (t == typeof(double)) return true;
+            if (_decs == null)
+            {
+                _decs = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bCAST\s*\((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!))\s+AS\s+(?:NUMERIC|DECIMAL)\s*(?:\(\s*\d+\s*(?:,\s*\d+\s*)?\))?\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                    _decs.Add(m.Groups[1].Value);
+            }
+            return _decs.Contains(_r.GetName(ordinal));
+        }
         // SQL Server reads CAST(... AS bit) [AS] name (and ISNULL of a bit column) as bit (Boolean); SQLite gives an integer: such columns read as Boolean here.
         private HashSet<string> _bits;
         private bool IsBit(int ordinal)

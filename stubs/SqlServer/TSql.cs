@@ -92,6 +92,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
                     ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
+            // SELECT ..., alias = STUFF(...): the same way of naming a column, for a STUFF( ... ) call (its parentheses matched).
+            s = StuffAlias(s);
             // BACKUP DATABASE [db] TO DISK = 'file': a copy of the database file (a path's backslashes as this system's separators);
             // sp_updatestats (its return code selected): the statistics SQLite's planner keeps, rebuilt, and 0.
             var backup = Regex.Match(s, "^\\s*BACKUP\\s+DATABASE\\s+(\\[[^\\]]*\\]|\\w+)\\s+TO\\s+DISK\\s*=\\s*\u0001(\\d+)\u0002\\s*;?\\s*$", I);
@@ -219,6 +221,7 @@ namespace Microsoft.Data.SqlClient
         private static string UpdateFromJoined(string body, string s)
         {
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)(?:\s+(?:AS\s+)?(?!(?:INNER|LEFT|RIGHT|JOIN|WHERE)\b)(\w+))?\s+((?:(?:INNER|LEFT)(?:\s+OUTER)?\s+)?JOIN\s+.*)$", I | RegexOptions.Singleline);
+            if (m.Success && !m.Groups[1].Value.Equals(m.Groups[4].Success ? m.Groups[4].Value : m.Groups[3].Value, StringComparison.OrdinalIgnoreCase)) return UpdateJoinedLater(body, s);
             if (!m.Success || m.Groups[1].Value.Equals("tsql_upd", StringComparison.OrdinalIgnoreCase)) return s;
             string table = m.Groups[3].Value, alias = m.Groups[4].Success ? m.Groups[4].Value : table, rest = m.Groups[5].Value, set = m.Groups[2].Value;
             if (!m.Groups[1].Value.Equals(alias, StringComparison.OrdinalIgnoreCase)) return s;
@@ -235,6 +238,24 @@ namespace Microsoft.Data.SqlClient
                 if (where != null) where = own.Replace(where, src + ".");
             }
             return $"UPDATE {table} AS tsql_upd SET {set} FROM {table} AS {src} {rest} WHERE tsql_upd.ID = {src}.ID" + (where != null ? $" AND ({where})" : "");
+        }
+
+        /// <summary>One statement UPDATE x SET ... FROM t ... JOIN x ON ... [WHERE w], x joined later without an alias: SQLite's UPDATE x
+        /// AS tsql_upd SET ... FROM t ... JOIN x AS tsql_src ON ... WHERE tsql_upd.ID = tsql_src.ID AND (w). Other text stays.</summary>
+        private static string UpdateJoinedLater(string body, string s)
+        {
+            var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(.*)$", I | RegexOptions.Singleline);
+            if (!m.Success) return s;
+            string table = m.Groups[1].Value, set = m.Groups[2].Value, rest = m.Groups[3].Value, where = null;
+            var join = new Regex(@"\bJOIN\s+" + Regex.Escape(table) + @"\s+ON\b", I);
+            if (!join.IsMatch(rest)) return s;
+            var w = Regex.Match(rest, @"^(.*)\s+WHERE\s+((?:(?!\bWHERE\b).)*)$", I | RegexOptions.Singleline);
+            if (w.Success && w.Groups[1].Value.Count(c => c == '(') == w.Groups[1].Value.Count(c => c == ')')) { rest = w.Groups[1].Value; where = w.Groups[2].Value; }
+            var own = new Regex(@"(?<![\w.])" + Regex.Escape(table) + @"\s*\.", I);
+            set = own.Replace(set, "tsql_src.");
+            rest = join.Replace(own.Replace(rest, "tsql_src."), "JOIN " + table + " AS tsql_src ON", 1);
+            if (where != null) where = own.Replace(where, "tsql_src.");
+            return $"UPDATE {table} AS tsql_upd SET {set} FROM {rest} WHERE tsql_upd.ID = tsql_src.ID" + (where != null ? $" AND ({where})" : "");
         }
 
         /// <summary>One statement INSERT INTO t [(cols)] OUTPUT INSERTED.a[, INSERTED.b] VALUES (...) | SELECT ...: SQLite's
@@ -270,6 +291,10 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+WHERE\s+(.*?)\s*(;|(?=\bSELECT\b)|$)", m =>
                 "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[3].Value + " FROM " + m.Groups[1].Value + " WHERE " + m.Groups[5].Value
                 + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " WHERE " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
+            // UPDATE x SET ... OUTPUT INSERTED.c INTO @t FROM ... [WHERE w]: the c of the rows the join finds kept in @t, then the update.
+            s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s+(.*?)\s+OUTPUT\s+INSERTED\s*\.\s*(\w+)\s+INTO\s+@(\w+)\s+(FROM\s+.*?)\s*(;|(?=\bINSERT\s+INTO\b)|$)", m =>
+                "INSERT INTO @" + m.Groups[4].Value + " SELECT " + m.Groups[1].Value + "." + m.Groups[3].Value + " " + m.Groups[5].Value
+                + "; UPDATE " + m.Groups[1].Value + " SET " + m.Groups[2].Value + " " + m.Groups[5].Value + "; ", I | RegexOptions.Singleline);
             foreach (var n in names) s = Regex.Replace(s, "@" + n + @"\b", "tsql_tv_" + n, I);
             return s;
         }
@@ -354,6 +379,33 @@ namespace Microsoft.Data.SqlClient
                     ? "(SELECT substr(group_concat(" + sep + " || tsql_v, ''), " + from1 + ") FROM (SELECT " + m.Groups[1].Value + expr + " AS tsql_v " + rest + "))"
                     : "(SELECT substr(group_concat(" + sep + " || (" + expr + "), ''), " + from1 + ") " + rest + ")";
                 s = s.Substring(0, m.Index) + repl + s.Substring(end + t.Length);
+                from = m.Index + repl.Length;
+            }
+            return s;
+        }
+
+        /// <summary>, alias = STUFF( ... ) in a select list becomes , STUFF( ... ) AS alias (elsewhere, as after SET, it stays;
+        /// the keyword before it is looked for outside parentheses).</summary>
+        private static string StuffAlias(string s)
+        {
+            var re = new Regex(@",\s*(\w+)\s*=\s*(?=STUFF\s*\()", I);
+            Match m;
+            int from = 0;
+            while (from < s.Length && (m = re.Match(s, from)).Success)
+            {
+                int depth = 0, i = s.IndexOf('(', m.Index + m.Length);
+                for (; i < s.Length; i++)
+                {
+                    if (s[i] == '(') depth++;
+                    else if (s[i] == ')' && --depth == 0) break;
+                }
+                if (i >= s.Length) break;
+                string before = s.Substring(0, m.Index), was;
+                do { was = before; before = Regex.Replace(before, @"\([^()]*\)", " "); } while (before != was);
+                if (Regex.Match(before, @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() != "SELECT") { from = m.Index + m.Length; continue; }
+                string call = s.Substring(m.Index + m.Length, i + 1 - m.Index - m.Length);
+                string repl = ", " + call + " AS " + m.Groups[1].Value;
+                s = s.Substring(0, m.Index) + repl + s.Substring(i + 1);
                 from = m.Index + repl.Length;
             }
             return s;

@@ -48,6 +48,17 @@ Public Class LogistikJobsTests
 
     ''' <summary>The main window's Neu (pId 0) or Bearbeiten on pNode; pStep runs on the opened form of type T once it is shown.</summary>
     Private Sub InNode(Of T As Form)(ByVal pNode As String, ByVal pId As Integer, ByVal pStep As Action(Of T))
+        InMain(Of T)(Sub(main)
+                         If pId = 0 Then
+                             Global.ObneZo.C_Main_TreeView.tsb_Neu(main, pNode, 0)
+                         Else
+                             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, pNode, pId, False)
+                         End If
+                     End Sub, pStep)
+    End Sub
+
+    '''<summary>pStart opens the form from the main window; pStep runs on the opened form of type T once it is shown.</summary>
+    Private Sub InMain(Of T As Form)(ByVal pStart As Action(Of Form), ByVal pStep As Action(Of T))
         Dim failure As Exception = Nothing
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim tm As New Timer With {.Interval = 200}
@@ -69,11 +80,7 @@ Public Class LogistikJobsTests
             Sub()
                 Try
                     tm.Start()
-                    If pId = 0 Then
-                        Global.ObneZo.C_Main_TreeView.tsb_Neu(main, pNode, 0)
-                    Else
-                        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, pNode, pId, False)
-                    End If
+                    pStart(main)
                 Catch ex As Exception
                     failure = ex
                     main.Close()
@@ -393,6 +400,26 @@ Public Class LogistikJobsTests
         Assert.True(Global.ObneZo.C_BririvoBereitstellung.ChangeACLorg("1,3"))
         tm.Dispose()
         Assert.Equal({"2", "1", "2"}, DorlaVex.C_Data.Table("SELECT ID_ACL_ORG FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryNote_ReconciledWithItsSuggestedTimberList_FromTheRibbonItem()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, EINZELSTAMM_CALC) VALUES (N'P', N'Polter', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, IST_VORLAGE, IST_VORFRACHT) VALUES (N'LS-001', 40, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG, ID_AUFTRAG_KOPF, NL_POLTER_NR) VALUES (1, 30.5, 1, 7, N'P-1'), (1, 9.5, 2, 7, N'P-2')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL, DATUM_HAB) VALUES (N'Liste Nord', 1, '2026-03-01')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, STK, KUBATUR, ID_AUFTRAG_KOPF, ID_T_ERFASSUNGSART) VALUES (1, 8, 40, 7, 1)")
+        ' The ribbon item's action (bbiLfsAbgleich).
+        InMain(Of Global.ObneZo.F_BRIRIVO_Abgleich)(Sub(main) Global.ObneZo.c_mdiRun.RunF_BRIRIVO_Abgleich(),
+            Sub(f)
+                Dim gv = CType(M(f, "gvLFS"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal("1", gv.GetDataRow(0)("ID_HAB_KOPF").ToString)
+                Click(f, "bbiAbgleich")
+            End Sub)
+        ' The entry is split over the note's two lines by their quantities, each part on its line's pile.
+        Dim t = DorlaVex.C_Data.Table("SELECT HAB.ID_LIEFERSCHEIN_DETAIL, HAB.STK, HAB.KUBATUR, POLTER.NUMMER FROM HAB LEFT JOIN POLTER ON POLTER.ID = HAB.ID_POLTER ORDER BY HAB.ID_LIEFERSCHEIN_DETAIL").Rows
+        Assert.Equal({"1|6|30.5|P-1", "2|2|9.5|P-2"}, t.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & CInt(r(1)) & "|" & CDec(r(2)).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & "|" & r(3).ToString).ToArray())
     End Sub
 
 End Class
