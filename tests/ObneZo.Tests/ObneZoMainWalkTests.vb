@@ -172,28 +172,21 @@ Public Class ObneZoMainWalkTests
 
     ''' <summary>Items whose job does not run yet, with what stops it (the README names them); they are clicked, their failures not counted.</summary>
     Private Shared ReadOnly Pending As New Dictionary(Of String, String) From {
-        {"bbiExportToPDF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToHTML", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToMHT", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToXLS", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToXLSX", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToRTF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToText", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
-        {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile) finds none here"},
+        {"bbiExportToPDF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToHTML", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToMHT", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToXLS", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToXLSX", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToRTF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToText", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
+        {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
         {"bbiBearbeitenQuick", "017 F_AdresseDM's quick edit: its data module's tables are not filled"},
-        {"bbiNews", "the news (C5): wfp_NEWS_USER_SEL and F_NewsEdit are missing"},
-        {"bbiWebBenutzer", "web and app users (issue 21 A7): WEB_USERS lacks its columns"},
-        {"bbiSelSerienAnder", "the addresses' serial change F_ADR_Anderung (issue 21 A1): wfp_T_KAT_ADRESS_SEL missing"},
-        {"bbiEinlesen", "the recorder's import node with no file listed reads the file ""-1"" (issue 25 I7 reads a listed file)"},
         {"bbiTAAssistantAusWB", "transport assistant and planning (issue 24 L4) not done"},
         {"bbiTAAssistantAusRech", "transport assistant and planning (issue 24 L4) not done"},
         {"bbiTAAssistantAusBM", "transport assistant and planning (issue 24 L4) not done"},
         {"bbiTAAssistantAusDC", "transport assistant and planning (issue 24 L4) not done"},
         {"bbiTAPlanAusWB", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAPlanAusRech", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiLfsAbgleich", "reconciling delivery notes (issue 24 L6) not done"},
-        {"bbiCIMAbgleich", "CIM reconciliation (issue 24 L11) not done"},
-        {"bbiCIMAbgleichLfs", "CIM reconciliation (issue 24 L11) not done"}}
+        {"bbiTAPlanAusRech", "transport assistant and planning (issue 24 L4) not done"}}
 
     ''' <summary>
     ''' Every item of the ribbon (and so of the grid's menu, which repeats the ribbon's groups), clicked once on the first node
