@@ -322,7 +322,7 @@ Partial Public Class F_Rech_AutomAbrech
               If C_Rech.CustPrufungBeforePrint(rechnr, "D") < 0 Then Continue For
               C_Rech.Fill_HabZertifikate(rechnr)
               al.Add(rechnr)
-              If .GetRowCellValue(I, "ZAHLART").ToString = "" Then strRechNr = strRechNr & IIf(strRechNr = "", "", ", ") & .GetRowCellValue(I, "NUMMER").ToString
+              If .GetRowCellValue(I, "ZAHLART").ToString = "" Then strRechNr = strRechNr & IIf(strRechNr = "", "", ", ") & IIf(.GetRowCellValue(I, "NUMMER").ToString = "", rechnr, .GetRowCellValue(I, "NUMMER")).ToString
             Case 1     'Wiederholungsdruck
               al.Add(rechnr)
             Case 2     'No REpeatDruck
