@@ -9,6 +9,8 @@ Imports Xunit
 Public Class RechJobs2Tests
     Inherits FreshDatabaseTest
 
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
     Public Sub New()
         MyBase.New("rech-jobs2-")
         JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
@@ -17,6 +19,14 @@ Public Class RechJobs2Tests
         LanviVo.C_SharedData.ID_ACL = 1
         ObtaTro.C_RepSharedData.CloseSqlConnection()
         ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        LanviVo.C_SharedData.IniFilePath = IO.Path.Combine(_dir, "ObneZo_ini.xml") ' the user's settings file, as the start opens it
+        IO.File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
     End Sub
 
     Private Shared Function M(o As Object, n As String) As Object
@@ -76,6 +86,57 @@ Public Class RechJobs2Tests
         Assert.Contains("FE-HV-14", Messages())
         Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, DATUM_FREIGABE FROM RECH_KOPF WHERE ID = 1").Rows(0)
         Assert.True(IsDBNull(k("NUMMER")) AndAlso IsDBNull(k("DATUM_FREIGABE")))
+    End Sub
+
+    <Fact>
+    Public Sub RunSerienBeleg_TheSelectedListsEntries_AreInvoicedToTheirForestOwners()
+        ' List Hieb 1 holds entries 1 and 2 of two forest owners, list Hieb 2 entry 3 of the first; none settled yet.
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Huber', N'HU'), ('101', N'Maier', N'MA')",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10), (1, N'2', 1, 2, 6, 6), (2, N'3', 1, 1, 4, 4)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (2, 1, 2), (3, 1, 1)",
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_WALDB', 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' Step 1: list Hieb 1 added to the selection, on; step 2: the forest owners' category focused, Neu clicked.
+        Dim seen As New HashSet(Of Form), failure As Exception = Nothing, made As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible AndAlso Not seen.Contains(w)).ToList()
+                                       seen.Add(x)
+                                       Select Case x.Name
+                                           Case "F_IZ_Ribb"
+                                               Dim tl = CType(M(x, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                               tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                               Click(x, "bbiEinfugenAlles")
+                                               Click(x, "bbiWeiter")
+                                           Case "F_Rech_AutomAbrech"
+                                               M(x, "gvAbr").FocusedRowHandle = 0
+                                               Click(x, "bbiNeu")
+                                               x.Close()
+                                       End Select
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Try
+            made = Global.ObneZo.C_Rech.RunSerienBeleg(1)
+        Finally
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.True(made, Messages())
+        ' One invoice a forest owner of the selected list, each with its entry; entry 3 of the other list on none.
+        Assert.Equal("1 1 1|1 2 2", String.Join("|", DorlaVex.C_Data.Table("SELECT RECH_KOPF.ID_T_KAT_ADRESS, RECH_KOPF.ID_ADR_KU, RECH_HOLZ_HAB.ID_HAB FROM RECH_KOPF INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
     End Sub
 
 End Class
