@@ -88,23 +88,23 @@ Public Class RechJobs2Tests
         Assert.True(IsDBNull(k("NUMMER")) AndAlso IsDBNull(k("DATUM_FREIGABE")))
     End Sub
 
-    <Fact>
-    Public Sub RunSerienBeleg_TheSelectedListsEntries_AreInvoicedToTheirForestOwners()
-        ' List Hieb 1 holds entries 1 and 2 of two forest owners, list Hieb 2 entry 3 of the first; none settled yet.
+    ''' <summary>The main window's Serienbeleg item on the forest owners' invoices (C_Rech.RunSerienBeleg): in step 1 list
+    ''' Hieb 1 (entries 1 and 2; Hieb 2 holds entry 3) added to the selection, on; in step 2 the category focused, Neu
+    ''' clicked. pOwners: the entries' forest owners (HAB_RECH_DATA rows).</summary>
+    Private Function SerienBeleg(pOwners As String) As Boolean
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
                        "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Huber', N'HU'), ('101', N'Maier', N'MA')",
                        "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
                        "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
                        "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10), (1, N'2', 1, 2, 6, 6), (2, N'3', 1, 1, 4, 4)",
-                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (2, 1, 2), (3, 1, 1)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES " & pOwners,
                        "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_WALDB', 1, 1)",
                        "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
                        "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        ' Step 1: list Hieb 1 added to the selection, on; step 2: the forest owners' category focused, Neu clicked.
-        Dim seen As New HashSet(Of Form), failure As Exception = Nothing, made As Boolean
+        Dim seen As New HashSet(Of Form), failure As Exception = Nothing
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Try
@@ -116,6 +116,7 @@ Public Class RechJobs2Tests
                                                tl.FocusedNode = tl.Nodes(0).Nodes(0)
                                                Click(x, "bbiEinfugenAlles")
                                                Click(x, "bbiWeiter")
+                                               If x.Visible Then x.Close() ' refused: the user gives up
                                            Case "F_Rech_AutomAbrech"
                                                M(x, "gvAbr").FocusedRowHandle = 0
                                                Click(x, "bbiNeu")
@@ -129,14 +130,28 @@ Public Class RechJobs2Tests
                            End Sub
         t.Start()
         Try
-            made = Global.ObneZo.C_Rech.RunSerienBeleg(1)
+            SerienBeleg = Global.ObneZo.C_Rech.RunSerienBeleg(1)
         Finally
             t.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.True(made, Messages())
+    End Function
+
+    <Fact>
+    Public Sub RunSerienBeleg_TheSelectedListsEntries_AreInvoicedToTheirForestOwners()
+        Assert.True(SerienBeleg("(1, 1, 1), (2, 1, 2), (3, 1, 1)"), Messages())
         ' One invoice a forest owner of the selected list, each with its entry; entry 3 of the other list on none.
         Assert.Equal("1 1 1|1 2 2", String.Join("|", DorlaVex.C_Data.Table("SELECT RECH_KOPF.ID_T_KAT_ADRESS, RECH_KOPF.ID_ADR_KU, RECH_HOLZ_HAB.ID_HAB FROM RECH_KOPF INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+    End Sub
+
+    <Fact>
+    Public Sub RunSerienBeleg_AnEntryWithoutForestOwner_IsRefusedWithItsMessage()
+        ' Entry 2 has no forest owner: the list is not added (FE-G1-52), and with nothing selected step 1 does not go on.
+        Assert.False(SerienBeleg("(1, 1, 1), (3, 1, 1)"))
+        Dim shown = Messages()
+        Assert.Contains("FE-G1-52", shown)
+        Assert.Contains("FE-HV-07", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_KOPF").Rows.Count)
     End Sub
 
 End Class
