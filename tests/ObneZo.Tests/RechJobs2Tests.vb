@@ -154,4 +154,64 @@ Public Class RechJobs2Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_KOPF").Rows.Count)
     End Sub
 
+    ''' <summary>A customer invoice opened with the node's Bearbeiten (F_Rech); pSteps run on it once shown.</summary>
+    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                               If f.Visible Then f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failures.Count > 0 Then Throw New Exception("in a dialog; messages: " & Messages(), failures(0))
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_TimberPositions_FromTheListsEntries_TheTotalsAndTaxComputed()
+        ' List Hieb 1: entry 1 (10 fm) sold to the customer at 80, entry 2 (6 fm) at 50; the organisation's VAT 20 %.
+        For Each q In {"INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)",
+                       "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, ID_T_MWST) VALUES (N'1', N'Forstbetrieb', 1), (N'300', N'Säge Süd', NULL)",
+                       "UPDATE ACL SET ID_ADR = 1 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10), (1, N'2', 1, 2, 6, 6)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 2, 1, 80), (2, 1, 2, 1, 50)",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 2, 1, 0)",
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failures As New List(Of Exception)
+        ' The invoice's timber item: the list's entries added in the selection, which is then closed.
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                    Sub(z)
+                        Dim tl = CType(M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                        tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                        Click(z, "bbiEinfugenAlles")
+                    End Sub, failures)
+                    Click(f, "bbiHIZ")
+                End Using
+            End Sub)
+        ' One line an entry (10 x 80, 6 x 50), linked to it; the tax row and the header's totals as C_Rech.MakeTaxes wrote them.
+        Assert.Equal("10 80 800|6 50 300", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        Assert.Equal("1|220|1100", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, CAST(PREIS AS FLOAT), CAST(PREIS_GRUND AS FLOAT) FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1100|1100|1320", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(NETTOPREIS_HOLZ AS FLOAT), CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+    End Sub
+
 End Class
