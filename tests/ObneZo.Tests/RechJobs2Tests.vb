@@ -155,9 +155,9 @@ Public Class RechJobs2Tests
     End Sub
 
     ''' <summary>A customer invoice opened with the node's Bearbeiten (F_Rech); pSteps run on it once shown.</summary>
-    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech))
+    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech), Optional pId As Integer = 1)
         Dim failure As Exception = Nothing
-        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", 1, False)
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", pId, False)
         Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -212,6 +212,49 @@ Public Class RechJobs2Tests
         Assert.Equal("10 80 800|6 50 300", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal("1|220|1100", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, CAST(PREIS AS FLOAT), CAST(PREIS_GRUND AS FLOAT) FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("1100|1100|1320", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(NETTOPREIS_HOLZ AS FLOAT), CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+    End Sub
+
+    ''' <summary>Invoice 2 (10 x 100 net at 20 %) of the customer who paid the released instalment invoice AZ-1 (500): the
+    ''' invoice's instalment item, AZ-1 ticked, pAmount deducted, OK.</summary>
+    Private Sub Abschlag(pAmount As String)
+        For Each q In {"INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0)",
+                       "INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Säge Süd')",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG, DATUM_RECH, DATUM_FREIGABE) VALUES (1, 1, 1, N'AZ-1', 1, 1, '2026-02-02', '2026-02-02')",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 1, 1, 0)",
+                       "INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Anzahlung', 1, 500, 1), (2, N'Rundholz', 10, 100, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Abschlagszahlung)(
+                    Sub(a)
+                        CType(M(a, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "AUSWAHL", True)
+                        M(a, "ucnAbschlagszahlung").Value = pAmount
+                        Click(a, "bbiOK")
+                    End Sub, failures)
+                    Click(f, "bbiAbschlagszahlung")
+                End Using
+            End Sub, 2)
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_Instalment_Deducted_TheTotalsAndTaxComputed()
+        Abschlag("300")
+        ' The deduction line (-300, linked to the instalment's line); 1000 - 300 net, its tax and the totals by C_Rech.MakeTaxes.
+        Assert.Equal("1 -300", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_RECH_WAREN_ABSCHLAGSZAHLUNG, CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN WHERE ID_RECH_KOPF = 2 AND ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|140|700", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, CAST(PREIS AS FLOAT), CAST(PREIS_GRUND AS FLOAT) FROM RECH_MWST WHERE ID_RECH_KOPF = 2").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("700|840", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF WHERE ID = 2").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_Instalment_MoreThanThePaidInstalment_IsRefusedWithItsMessage()
+        Abschlag("600")
+        Assert.Contains("FE-RE-19", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN WHERE ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL").Rows.Count)
     End Sub
 
 End Class
