@@ -177,9 +177,10 @@ Public Class RechJobs2Tests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
-    <Fact>
-    Public Sub F_Rech_TimberPositions_FromTheListsEntries_TheTotalsAndTaxComputed()
-        ' List Hieb 1: entry 1 (10 fm) sold to the customer at 80, entry 2 (6 fm) at 50; the organisation's VAT 20 %.
+    ''' <summary>List Hieb 1: entry 1 (10 fm) sold to the customer at 80, entry 2 (6 fm) at 50; the organisation's VAT 20 %.
+    ''' The invoice's timber item: the list's entries added in the selection (F_IZ_Ribb RECH_HDS), which is then closed.
+    ''' pRows: rows made beforehand.</summary>
+    Private Sub Holz(ParamArray pRows() As String)
         For Each q In {"INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)",
                        "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1)",
@@ -192,11 +193,10 @@ Public Class RechJobs2Tests
                        "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 2, 1, 0)",
                        "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)",
                        "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
-                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}.Concat(pRows)
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         Dim failures As New List(Of Exception)
-        ' The invoice's timber item: the list's entries added in the selection, which is then closed.
         InInvoice(failures,
             Sub(f)
                 Using tm = OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
@@ -208,10 +208,25 @@ Public Class RechJobs2Tests
                     Click(f, "bbiHIZ")
                 End Using
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_TimberPositions_FromTheListsEntries_TheTotalsAndTaxComputed()
+        Holz()
         ' One line an entry (10 x 80, 6 x 50), linked to it; the tax row and the header's totals as C_Rech.MakeTaxes wrote them.
         Assert.Equal("10 80 800|6 50 300", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal("1|220|1100", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, CAST(PREIS AS FLOAT), CAST(PREIS_GRUND AS FLOAT) FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("1100|1100|1320", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(NETTOPREIS_HOLZ AS FLOAT), CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_TimberPositions_OfTwoDeliveryTerms_AreRefusedWithItsMessage()
+        ' The two entries lie in lots sold on different delivery terms.
+        Holz("INSERT INTO T_LIEFERART (KURZ) VALUES (N'FS'), (N'FW')",
+             "INSERT INTO HAB_LOS_KOPF (ID_HAB_KOPF, LOSNR, ID_T_LIEFERART_VK) VALUES (1, N'L1', 1), (1, N'L2', 2)",
+             "UPDATE HAB SET ID_LOS_KOPF = ID")
+        Assert.Contains("SI-RE-07", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB").Rows.Count)
     End Sub
 
     ''' <summary>Invoice 2 (10 x 100 net at 20 %) of the customer who paid the released instalment invoice AZ-1 (500): the
