@@ -272,4 +272,43 @@ Public Class RechJobs2Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN WHERE ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL").Rows.Count)
     End Sub
 
+    ''' <summary>Invoices R1 (119) and R2 (200) of a customer, released, paid by bank transfer: the journal opened as the
+    ''' main window's node does, the transfer node of the customers focused, pTicked rows ticked, the date set, its
+    ''' Bezahlt setzen item clicked.</summary>
+    Private Sub Bezahlt(ParamArray pTicked() As Integer)
+        For Each q In {"INSERT INTO T_ZAHLART (KURZ, LANG, IST_SEPA, FUR_AUSGANGSRECHNUNG, FUR_EINGANGSRECHNUNG, UNZULASSIG, LDNR) VALUES (N'UE', N'Überweisung', 0, 1, 1, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG, IST_RECHNUNG, UNZULASSIG, LDNR) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1, 0, 1)",
+                       "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'300', N'SS', N'Säge Süd')",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, ID_T_KAT_ADRESS, ID_T_ZAHLART, NUMMER, DATUM_RECH, DATUM_FREIGABE, DATUM_NETTO, BRUTTOPREIS) VALUES (1, 1, 1, 1, N'R1', '2026-03-01', '2026-03-01', '2099-03-31', 119), (1, 1, 1, 1, N'R2', '2026-03-02', '2026-03-02', '2099-03-31', 200)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Global.ObneZo.c_mdiRun.RunF_RJ(False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_RechJournal)().Single()
+        Try
+            Dim tl = CType(M(f, "tlRechJournal"), DevExpress.XtraTreeList.TreeList)
+            tl.FocusedNode = tl.Nodes(0).Nodes(0).Nodes(0)
+            Dim gv = CType(M(f, "gvJournal"), DevExpress.XtraGrid.Views.Grid.GridView)
+            For Each i In pTicked
+                gv.GetDataRow(i)("AUSWAHL") = True
+            Next
+            M(f, "ucdEinzugsdatum").Value = New Date(2026, 4, 15)
+            Click(f, "bbiBezahltSetzten")
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RechJournal_BezahltSetzen_TheTickedInvoicesArePaidTheirOpenAmountOnTheDate()
+        Bezahlt(1)
+        Assert.Equal("2 1 200 2026-04-15", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_RECH_KOPF, ID_T_ZAHLART, CAST(BETRAG AS FLOAT), DATUM_ZAHL FROM RECH_ZAHLUNG").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd"), v.ToString()))))
+    End Sub
+
+    <Fact>
+    Public Sub RechJournal_BezahltSetzen_NothingTicked_IsRefusedWithItsMessage()
+        Bezahlt()
+        Assert.Contains("FE-GL-01", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_ZAHLUNG").Rows.Count)
+    End Sub
+
 End Class
