@@ -311,4 +311,54 @@ Public Class RechJobs2Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_ZAHLUNG").Rows.Count)
     End Sub
 
+    ''' <summary>Completed offer A-1 (one goods line) opened with the node's Bearbeiten (F_Angebot), its print item
+    ''' clicked. pKunde: the offer's customer (NULL for none).</summary>
+    Private Sub AngebotDruck(pKunde As String)
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        For Each q In {"INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)",
+                       "INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Säge Süd')",
+                       "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_FREIGABE) VALUES (1, 1, " & pKunde & ", N'A-1', 1, '2026-03-02')",
+                       "INSERT INTO ANGEBOT_WAREN (ID_ANGEBOT_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Wertastung', 4, 30, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Try
+                                   Click(f, "bbiAusdruck")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the offer; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub F_Angebot_Ausdruck_ThePrintFileIsWrittenAndStored()
+        AngebotDruck("1")
+        ' The report's PDF in the temp folder, stored with the offer with its print copy; the offer then locked.
+        Assert.True(IO.File.Exists(IO.Path.Combine(_dir, "A-1.pdf")), Messages())
+        Dim d = DorlaVex.C_Data.Table("SELECT ANGEBOT_DOKUMENT, ANGEBOT_DOKUMENT_FILE, DRUCK_PRNX_FILE FROM ANGEBOT_KOPF_DOKUMENTE WHERE ID_ANGEBOT_KOPF = 1").Rows(0)
+        Assert.Equal("A-1.pdf", d(0))
+        Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(_dir, "A-1.pdf")), CType(d(1), Byte()))
+        Assert.NotEmpty(CType(d(2), Byte()))
+    End Sub
+
+    <Fact>
+    Public Sub F_Angebot_Ausdruck_WithoutCustomer_IsRefusedWithItsMessage()
+        AngebotDruck("NULL")
+        Assert.Contains("FE-AN-03", Messages())
+        Assert.False(IO.File.Exists(IO.Path.Combine(_dir, "A-1.pdf")))
+    End Sub
+
 End Class

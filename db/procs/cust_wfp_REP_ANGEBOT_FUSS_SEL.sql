@@ -1,0 +1,5 @@
+-- cust_wfp_REP_ANGEBOT_FUSS_SEL @ID_ANGEBOT_KOPF: a customer's own footer fields of the offer; none in the standard
+-- database: the key alone.
+SELECT ANGEBOT_KOPF.ID AS ID_ANGEBOT_KOPF
+FROM ANGEBOT_KOPF
+WHERE ANGEBOT_KOPF.ID = @ID_ANGEBOT_KOPF
