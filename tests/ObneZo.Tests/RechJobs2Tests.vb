@@ -361,4 +361,58 @@ Public Class RechJobs2Tests
         Assert.False(IO.File.Exists(IO.Path.Combine(_dir, "A-1.pdf")))
     End Sub
 
+    ''' <summary>Released invoice RE-1 of a customer with a mail address, mailed with the invoice form's mail item
+    ''' through the user's SMTP account (a receiver on this machine); the mail dialog sent as it stands. pDruck: the
+    ''' invoice's print is stored, as its final print stores it.</summary>
+    Private Function Mail(pDruck As Boolean) As SmtpReceiver
+        Dim smtp As New SmtpReceiver
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_EMAIL (PROPERTY_NAME, HOST, PORT, MAIL_FROM, USERNAME, USE_OUTLOOK) VALUES (N'USER', N'127.0.0.1', @PORT, N'buero@forst.example', N'buero@forst.example', 0)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("PORT", 10, smtp.Port.ToString)})
+        LanreTo.C_AppSettings.LoadSettings(False)
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0)",
+                       "INSERT INTO ADR (NUMMER, NAME, EMAIL) VALUES (N'300', N'Säge Süd', N'saege@holz.example')",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG, DATUM_RECH, DATUM_FREIGABE) VALUES (1, 1, 1, N'RE-1', 1, 0, '2026-03-02', '2026-03-02')",
+                       "INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH) VALUES (1, N'Rundholz', 10, 100)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        If pDruck Then DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT, RECH_DOKUMENT_FILE) VALUES (1, N'RE-1.pdf', @F)",
+                                                  {DorlaVex.C_Data.ParBindVarBinary("@F", Text.Encoding.ASCII.GetBytes("%PDF-1.4 Rechnung RE-1"))})
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.CalneRio.F_MailNew)(Sub(w) CType(M(w, "bSend"), Button).PerformClick(), failures)
+                    Click(f, "bbiEmail")
+                End Using
+            End Sub)
+        Return smtp
+    End Function
+
+    <Fact>
+    Public Sub F_Rech_Email_TheMailHoldsTheInvoicesPrint()
+        Using smtp = Mail(True)
+            Dim sent = Assert.Single(smtp.Mails)
+            Assert.Equal("saege@holz.example", sent.Key)
+            Dim msg = MimeKit.MimeMessage.Load(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(sent.Value)))
+            Dim att = DirectCast(Assert.Single(msg.Attachments), MimeKit.MimePart)
+            Assert.Equal("RE-1.pdf", att.FileName)
+            Using s As New IO.MemoryStream
+                att.Content.DecodeTo(s)
+                Assert.Equal("%PDF-1.4 Rechnung RE-1", Text.Encoding.ASCII.GetString(s.ToArray()))
+            End Using
+        End Using
+        ' The invoice is marked mailed.
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_EMAIL FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub F_Rech_Email_WithoutPrint_IsRefusedWithItsMessage()
+        Using smtp = Mail(False)
+            Assert.Contains("FE-RE-08", Messages())
+            Assert.Empty(smtp.Mails)
+        End Using
+    End Sub
+
 End Class
