@@ -55,6 +55,8 @@ Public MustInherit Class FreshDatabaseTest
         ' Each test is a fresh start of the program: windows that earlier tests left in the window list don't count
         ' against its cap of open windows.
         CalbeTra.c_mdi.alMDI.Clear()
+        ' Nor does it know the message texts that C_Loc cached from an earlier test's database (a text not found is cached too).
+        DirectCast(GetType(WfpLocCore.C_Loc).GetField("colMeldung", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Microsoft.VisualBasic.Collection).Clear()
     End Sub
 
     ''' <summary>The messages shown since the last call (the message log, emptied).</summary>
