@@ -81,6 +81,10 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bSplit\s*\(\s*([^()]+?)\s*\)", "(WITH RECURSIVE tsql_split(v, rest) AS (SELECT NULL, $1 || ',' UNION ALL "
                 + "SELECT trim(substr(rest, 1, instr(rest, ',') - 1)), substr(rest, instr(rest, ',') + 1) FROM tsql_split WHERE rest <> '') "
                 + "SELECT CASE WHEN CAST(v AS INTEGER) || '' = v THEN CAST(v AS INTEGER) ELSE v END AS ID FROM tsql_split WHERE v IS NOT NULL AND v <> '')", I);
+            // The database's function f_midetor_WORKING_WEEK_DAYS(date): the working days Monday to Friday of the date's week, one
+            // row a day (WEEK_DAY, the date; WEEK_NR, 1 for Monday to 5 for Friday).
+            s = Regex.Replace(s, @"\bf_midetor_WORKING_WEEK_DAYS\s*\(\s*([^()]+?)\s*\)", "(WITH RECURSIVE tsql_wwd(WEEK_NR) AS (SELECT 1 UNION ALL SELECT WEEK_NR + 1 FROM tsql_wwd WHERE WEEK_NR < 5) "
+                + "SELECT tsql_dateadd('day', WEEK_NR - 1 - (CAST(strftime('%w', tsql_convert('date', $1)) AS INTEGER) + 6) % 7, tsql_convert('date', $1)) AS WEEK_DAY, WEEK_NR FROM tsql_wwd)", I);
             // The database's functions f_midetor_VERTRAG_MENGEN_OFFEN_ZUGEORDNET/_VERRECHNET(line, organisation): what of a
             // contract's quantity line is still open: its quantity less the lots assigned to it (HAB_RECH_DATA), or less those
             // of them that an invoice holds (RECH_HOLZ_HAB). The organisation is taken and not used: a line's lots count in all.
@@ -89,7 +93,7 @@ namespace Microsoft.Data.SqlClient
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
             // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
-            s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
+            s = Regex.Replace(s, @",\s*\[?(\w+)\]?\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
                     ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
             // SELECT ..., alias = STUFF(...): the same way of naming a column, for a STUFF( ... ) call (its parentheses matched).
@@ -312,6 +316,16 @@ namespace Microsoft.Data.SqlClient
                     body = s.Substring(at, inner - at);
                     return inner;
                 }
+                // The statement ends at an ELSE of its IF (one outside brackets and CASE ... END).
+                int cases = 0;
+                foreach (Match w in Regex.Matches(first, @"\b(CASE|END|ELSE)\b", I))
+                {
+                    if (Depth(first, w.Index) != 0) continue;
+                    string k = w.Value.ToUpperInvariant();
+                    if (k == "CASE") cases++;
+                    else if (k == "END") cases--;
+                    else if (cases == 0) { first = first.Substring(0, w.Index); break; }
+                }
                 body = first;
                 return at + first.Length;
             }
@@ -334,8 +348,10 @@ namespace Microsoft.Data.SqlClient
         private static string Guarded(string st, string guard)
         {
             if (guard == null || st.Trim() == "") return st;
-            var ins = Regex.Match(st, @"^(\s*INSERT\s+INTO\s+[\w"".]+\s*(?:\([^()]*\))?\s*)((?:SELECT|VALUES|WITH)\b.*)$", I | RegexOptions.Singleline);
-            if (ins.Success) return ins.Groups[1].Value + "SELECT * FROM (" + ins.Groups[2].Value + ") WHERE " + guard;
+            // INSERT ... OUTPUT INSERTED.c ... VALUES: the rows taken only then, their c returned (RETURNING).
+            var ins = Regex.Match(st, @"^(\s*INSERT\s+INTO\s+[\w"".]+\s*(?:\([^()]*\))?\s*)(?:OUTPUT\s+(INSERTED\s*\.\s*[\w""]+(?:\s*,\s*INSERTED\s*\.\s*[\w""]+)*)\s+)?((?:SELECT|VALUES|WITH)\b.*)$", I | RegexOptions.Singleline);
+            if (ins.Success) return ins.Groups[1].Value + "SELECT * FROM (" + ins.Groups[3].Value + ") WHERE " + guard
+                + (ins.Groups[2].Success ? " RETURNING " + Regex.Replace(ins.Groups[2].Value, @"INSERTED\s*\.\s*", "", I) : "");
             if (Regex.IsMatch(st, @"^\s*(SELECT|WITH)\b", I)) return "SELECT * FROM (" + st + ") WHERE " + guard;
             if (!Regex.IsMatch(st, @"^\s*(UPDATE|DELETE)\b", I)) return st;
             var where = Regex.Matches(st, @"\bWHERE\b", I).Cast<Match>().LastOrDefault(w => Depth(st, w.Index) == 0);
@@ -446,6 +462,8 @@ namespace Microsoft.Data.SqlClient
         private static string TableVariables(string s)
         {
             var names = new List<string>();
+            // A script of plain statements after the declaration (DECLARE @t TABLE (...) INSERT INTO @t SELECT ... SELECT ...).
+            if (Regex.IsMatch(s, @"\bDECLARE\s+@\w+\s+TABLE\b", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
             s = Regex.Replace(s, @"\bDECLARE\s+@(\w+)\s+TABLE\s*(\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\))\s*;?", m =>
             {
                 names.Add(m.Groups[1].Value);
@@ -472,7 +490,7 @@ namespace Microsoft.Data.SqlClient
         private static string TempTables(string s, List<string> lits)
         {
             if (s.IndexOf('#') < 0 && !lits.Any(l => l.Contains("#"))) return s;
-            if (Regex.IsMatch(s, @"\bCREATE\s+TABLE\s+#", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
+            if (Regex.IsMatch(s, @"\bCREATE\s+TABLE\s+#|\bSELECT\s(?:(?!\bFROM\b)[^;])*?\bINTO\s+#", I) && s.IndexOf(';') < 0 && !Regex.IsMatch(s, @"\b(IF|BEGIN|WHILE)\b", I)) s = StatementBreaks(s);
             // OBJECT_ID('tempdb..#x'): whether the connection has that temp table (1 or NULL).
             s = Regex.Replace(s, "\\bOBJECT_ID\\s*\\(\\s*\u0001(\\d+)\u0002\\s*\\)", m =>
             {
