@@ -1,0 +1,110 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25, planning, further jobs: the crew schedule, opened as the main window opens it, on rows the tests make, on a
+''' fresh stand-in database.
+''' </summary>
+Public Class PlanJobs2Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("plan-jobs2-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Function Invoke(o As Object, n As String, ParamArray a() As Object) As Object
+        Return o.GetType().GetMethod(n, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(o, a)
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>pOpen shows a dialog of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
+    Private Sub InDialog(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim failure As Exception = Nothing
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                       If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                       timer.Stop()
+                                       Try
+                                           pSteps(f)
+                                       Catch ex As Exception
+                                           failure = ex
+                                       End Try
+                                       f.Close()
+                                   End Sub
+            timer.Start()
+            pOpen()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>The plan items of the worker's board (the first of the accordion).</summary>
+    Private Shared Function Board(f As Global.ObneZo.F_Terminplan) As List(Of Global.ObneZo.PlanItem)
+        Dim ac = DirectCast(M(f, "acData"), DevExpress.XtraBars.Navigation.AccordionControl)
+        Dim b = ac.Elements(0).ContentContainer.Controls.OfType(Of Global.ObneZo.ucTerminWeekPlan)().Single()
+        Return DirectCast(DirectCast(M(b, "gcPlan"), DevExpress.XtraGrid.GridControl).DataSource, System.ComponentModel.BindingList(Of Global.ObneZo.PlanItem)).ToList()
+    End Function
+
+    <Fact>
+    Public Sub F_Terminplan_AnOrderPlannedForAWorker_Saved_Listed_ThenCopiedToAnotherDay()
+        Dim monday = Today.AddDays(-((Today.DayOfWeek + 6) Mod 7))
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+            "INSERT INTO ADR_ARB_LOHN_LOHNGRUPPE (ID_ADR, DATUM_VON) VALUES (1, '2020-01-01')",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')")
+        ' The tools node TERMINPLAN: the week's five days (their remarks) loaded, the worker's board empty, the order offered.
+        InDialog(Of Global.ObneZo.F_Terminplan)(
+            Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(Nothing, "TERMINPLAN", False),
+            Sub(f)
+                Assert.Equal(5, DirectCast(M(f, "dtPlanItems"), List(Of Global.ObneZo.PlanItem)).Where(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.BemerkungDay).Count())
+                Assert.Empty(Board(f))
+                Assert.Equal("A-1", DirectCast(M(f, "dtAuftrag"), List(Of Global.ObneZo.PlanItem)).Single().Caption)
+                ' The order dropped on the worker's Tuesday (the board's drop as the form takes it), saved.
+                Click(f, "bbiBearbeiten")
+                Assert.True(CBool(Invoke(f, "HandleTerminPlanAdd", New Global.ObneZo.PlanItem(1, 1), monday.AddDays(1))))
+                Click(f, "bbiSpeichern")
+                Dim planned = Board(f).Single(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.Auftrag)
+                Assert.Equal("A-1|" & monday.AddDays(1).ToShortDateString(), planned.Caption & "|" & planned.DatumPlan.Value.ToShortDateString())
+                ' Moved to Thursday on the board: the form asks, its first answer keeps the entry and plans a copy there.
+                Click(f, "bbiBearbeiten")
+                planned.DatumPlan = monday.AddDays(3)
+                Assert.True(CBool(Invoke(f, "HandleTerminPlanChanged", planned, monday.AddDays(1), monday.AddDays(3))))
+                Click(f, "bbiSpeichern")
+                Assert.Equal(2, Board(f).Where(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.Auftrag).Count())
+            End Sub)
+        Dim rows = DorlaVex.C_Data.Table("SELECT ID_ADR, ID_AUFTRAG_KOPF, DATUM_PLAN FROM TERMIN_PLAN ORDER BY DATUM_PLAN").Rows.Cast(Of DataRow)()
+        Assert.Equal({"1|1|" & monday.AddDays(1).ToShortDateString(), "1|1|" & monday.AddDays(3).ToShortDateString()},
+                     rows.Select(Function(r) r(0) & "|" & r(1) & "|" & CDate(r(2)).ToShortDateString()))
+    End Sub
+
+End Class
