@@ -24,6 +24,7 @@ Public Class PlanJobs2Tests
     End Sub
 
     Public Overrides Sub Dispose()
+        ObtaTro.C_RepSharedData.CloseSqlConnection()
         LanviVo.C_SharedData.IniFilePath = _iniBefore
         MyBase.Dispose()
     End Sub
@@ -105,6 +106,27 @@ Public Class PlanJobs2Tests
         Dim rows = DorlaVex.C_Data.Table("SELECT ID_ADR, ID_AUFTRAG_KOPF, DATUM_PLAN FROM TERMIN_PLAN ORDER BY DATUM_PLAN").Rows.Cast(Of DataRow)()
         Assert.Equal({"1|1|" & monday.AddDays(1).ToShortDateString(), "1|1|" & monday.AddDays(3).ToShortDateString()},
                      rows.Select(Function(r) r(0) & "|" & r(1) & "|" & CDate(r(2)).ToShortDateString()))
+    End Sub
+
+    <Fact>
+    Public Sub R_LohnMitarbeiterMonth_TheWorkersDaysAllowancesHolidayCreditAndBalance()
+        Sql("INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')",
+            "INSERT INTO T_ME (KURZ, LANG) VALUES (N'Tg', N'Tag')",
+            "INSERT INTO WARENKATALOG (KURZ, ID_T_ME) VALUES (N'Schmutzzulage', 1)",
+            "INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, ID_AUFTRAG_KOPF, DATUM_BUCHUNG, MENGE) VALUES (1, 1, '2026-03-03', 7.5)",
+            "INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, ID_AUFTRAG_KOPF, ID_WARENKATALOG, DATUM_BUCHUNG, MENGE) VALUES (1, 1, 1, '2026-03-03', 1)",
+            "INSERT INTO ADR_ARB_LOHN_FERIENGUT (ID_ADR, DATUM_FERIEN, GUTHABEN, BEMERKUNG) VALUES (1, '2026-01-01', 200, N'Jahresguthaben')",
+            "INSERT INTO SOLLSTUNDEN_KOPF (JAHR) VALUES (N'2026')",
+            "INSERT INTO SOLLSTUNDEN (ID_SOLLSTUNDEN_KOPF, MONAT, STUNDEN) VALUES (1, N'3', N'176')")
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        ' As the ribbon's report ARBEIT02 (monthly report) prints it for March 2026, the month not closed.
+        Dim file As String = Path.Combine(_dir, "monat.txt")
+        CylaRa.C_Reports.Get_R_LohnMitarbeiterMonth("", "1", New Date(2026, 3, 1), New Date(2026, 3, 31), False).ExportToText(file)
+        Dim text = IO.File.ReadAllText(file)
+        For Each s In {"A-1", "Pflege", 7.5D.ToString(), "Schmutzzulage", "Jahresguthaben", "200", "176", (-168.5D).ToString()}
+            Assert.True(text.Contains(s), s & " not in: " & text)
+        Next
     End Sub
 
 End Class
