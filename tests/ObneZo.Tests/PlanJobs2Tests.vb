@@ -90,9 +90,10 @@ Public Class PlanJobs2Tests
                 Assert.Equal(5, DirectCast(M(f, "dtPlanItems"), List(Of Global.ObneZo.PlanItem)).Where(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.BemerkungDay).Count())
                 Assert.Empty(Board(f))
                 Assert.Equal("A-1", DirectCast(M(f, "dtAuftrag"), List(Of Global.ObneZo.PlanItem)).Single().Caption)
-                ' The order dropped on the worker's Tuesday (the board's drop as the form takes it), saved.
+                ' The order dropped on the worker's Tuesday (the board's drop as the form takes it) and a remark for the week, saved.
                 Click(f, "bbiBearbeiten")
                 Assert.True(CBool(Invoke(f, "HandleTerminPlanAdd", New Global.ObneZo.PlanItem(1, 1), monday.AddDays(1))))
+                M(f, "ucrBemerkungWeek").Value = "Sturmholz zuerst"
                 Click(f, "bbiSpeichern")
                 Dim planned = Board(f).Single(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.Auftrag)
                 Assert.Equal("A-1|" & monday.AddDays(1).ToShortDateString(), planned.Caption & "|" & planned.DatumPlan.Value.ToShortDateString())
@@ -103,6 +104,7 @@ Public Class PlanJobs2Tests
                 Click(f, "bbiSpeichern")
                 Assert.Equal(2, Board(f).Where(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.Auftrag).Count())
             End Sub)
+        Assert.Equal("Sturmholz zuerst", DorlaVex.C_Data.Table("SELECT BEMERKUNG FROM TERMIN_PLAN_BEM WHERE ID_ACL = 1").Rows.Cast(Of DataRow)().Single()(0))
         Dim rows = DorlaVex.C_Data.Table("SELECT ID_ADR, ID_AUFTRAG_KOPF, DATUM_PLAN FROM TERMIN_PLAN ORDER BY DATUM_PLAN").Rows.Cast(Of DataRow)()
         Assert.Equal({"1|1|" & monday.AddDays(1).ToShortDateString(), "1|1|" & monday.AddDays(3).ToShortDateString()},
                      rows.Select(Function(r) r(0) & "|" & r(1) & "|" & CDate(r(2)).ToShortDateString()))
