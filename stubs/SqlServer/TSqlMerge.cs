@@ -39,16 +39,25 @@ namespace Microsoft.Data.SqlClient
             if (!m.Success) return sql;
             string s = m.Groups[1].Value, on = m.Groups[2].Value;
             string scope = "";
+            var aliases = new Dictionary<string, string>(System.StringComparer.OrdinalIgnoreCase);
             if (cte != null)
             {
                 if (!string.Equals(cte, table, System.StringComparison.OrdinalIgnoreCase)) return sql;
-                var c = Regex.Match(cteBody, @"^\s*SELECT\s+.*?\s+FROM\s+([\w.\[\]]+)(?:\s+(?:AS\s+)?(?!WHERE\b)(\w+))?(?:\s+WHERE\s+(.*?))?\s*$", I);
+                var c = Regex.Match(cteBody, @"^\s*SELECT\s+(.*?)\s+FROM\s+([\w.\[\]]+)(?:\s+(?:AS\s+)?(?!WHERE\b)(\w+))?(?:\s+WHERE\s+(.*?))?\s*$", I);
                 if (!c.Success) return sql;
-                table = c.Groups[1].Value;
-                string inner = c.Groups[2].Success ? c.Groups[2].Value : table;
-                if (c.Groups[3].Success)
-                    scope = $" AND {t}.rowid IN (SELECT {inner}.rowid FROM {table} {inner} WHERE {c.Groups[3].Value})";
+                table = c.Groups[2].Value;
+                string inner = c.Groups[3].Success ? c.Groups[3].Value : table;
+                if (c.Groups[4].Success)
+                    scope = $" AND {t}.rowid IN (SELECT {inner}.rowid FROM {table} {inner} WHERE {c.Groups[4].Value})";
+                // A column the CTE names anew ("col alias" / "col AS alias") stands for its column of the table.
+                foreach (string item in c.Groups[1].Value.Split(','))
+                {
+                    var a = Regex.Match(item.Trim(), @"^(\w+)\s+(?:AS\s+)?(\w+)$", I);
+                    if (a.Success) aliases[a.Groups[2].Value] = a.Groups[1].Value;
+                }
             }
+            foreach (var a in aliases)
+                on = Regex.Replace(on, $@"\b{t}\s*\.\s*{a.Key}\b", $"{t}.{a.Value}", I);
             string insert = null, update = null;
             bool delete = false;
             foreach (string clause in Regex.Split(m.Groups[3].Value, @"\bWHEN\s+(?=(?:NOT\s+)?MATCHED\b)", I))
@@ -56,8 +65,10 @@ namespace Microsoft.Data.SqlClient
                 string w = clause.Trim().TrimEnd(';').Trim();
                 if (w == "") continue;
                 Match x;
+                foreach (var a in aliases)
+                    w = Regex.Replace(w, $@"\b{t}\s*\.\s*{a.Key}\b", $"{t}.{a.Value}", I);
                 if ((x = Regex.Match(w, @"^NOT\s+MATCHED(?:\s+BY\s+TARGET)?\s+THEN\s+INSERT\s*\((.*?)\)\s*VALUES\s*\((.*)\)$", I)).Success)
-                    insert = $"INSERT INTO {table} ({x.Groups[1].Value}) SELECT {x.Groups[2].Value} FROM ({src}) AS {s} "
+                    insert = $"INSERT INTO {table} ({Regex.Replace(x.Groups[1].Value, @"\w+", n => aliases.TryGetValue(n.Value, out string col) ? col : n.Value)}) SELECT {x.Groups[2].Value} FROM ({src}) AS {s} "
                            + $"WHERE NOT EXISTS (SELECT 1 FROM {table} AS {t} WHERE ({on}){scope});";
                 else if ((x = Regex.Match(w, @"^MATCHED\s+THEN\s+UPDATE\s+SET\s+(.*)$", I)).Success)
                     update = $"UPDATE {table} AS {t} SET {Regex.Replace(x.Groups[1].Value, @"(^|,)\s*" + t + @"\s*\.\s*", "$1 ", I)} "

@@ -132,3 +132,50 @@ Public Class PlanJobs2Tests
     End Sub
 
 End Class
+
+''' <summary>Issue 25: saves whose SQL is a MERGE, through the forms as the main window opens them, behind the licence check.</summary>
+Public Class AppConfigJobsTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("app-config-")
+    End Sub
+
+    <Fact>
+    Public Sub F_Bririvo_AppConfig_AModelsSwitchChanged_Saved_ReadBackAfterReopening()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, RELATION, MODEL) VALUES (N'Fahrer', N'BRIRIVO_APP_CONFIG', N'')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_APP_KONFIG_KOPF (ID_MODELS, TO_NEU, TO_EDIT) VALUES (1, 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_JALVEVIA_FELDER (FELD_NAME, LANG, TYP) VALUES (N'NUMMER', N'Auftragsnummer', N'TO')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_APP_KONFIG (ID_JALVEVIA_APP_KONFIG_KOPF, ID_T_JALVEVIA_FELDER, ROWNUMBER_DETAIL, ZEILENUMBRUCH_DETAIL, IST_FILTER) VALUES (1, 1, 1, 0, 0)")
+        ' The model chosen, edit mode on, pChange done, edit mode off: the form asks to save and is answered Yes.
+        Dim edit = Sub(f As Global.ObneZo.F_Main_Ribb, pChange As Action(Of Global.ObneZo.F_Bririvo_AppConfig))
+                       Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "BRIRIVO_APP_CONFIG", False)
+                       Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_Bririvo_AppConfig).Single
+                       Dim models = CType(LogistikJobsTests.M(c, "bsiModelle"), DevExpress.XtraBars.BarSubItem)
+                       models.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "Fahrer").Item.PerformClick()
+                       Dim toggle = CType(LogistikJobsTests.M(c, "btsiEdit"), DevExpress.XtraBars.BarToggleSwitchItem)
+                       toggle.PerformClick()
+                       pChange(c)
+                       toggle.PerformClick()
+                       If toggle.Checked Then toggle.Checked = False
+                       c.Close()
+                   End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        edit(f, Sub(c) LogistikJobsTests.M(c, "uccToEdit").ValueChecked = True)
+                                        ' Reopened: the switch as saved, the detail field kept.
+                                        edit(f, Sub(c)
+                                                    Assert.True(LogistikJobsTests.M(c, "uccToEdit").ValueChecked)
+                                                    Dim fields = CType(LogistikJobsTests.M(LogistikJobsTests.M(c, "ucTODetail"), "gcField").DataSource, DataTable)
+                                                    Assert.Equal({"Auftragsnummer"}, fields.Rows.Cast(Of DataRow).Select(Function(r) r("BEZEICHNUNG").ToString))
+                                                    ' An article query that does not run: refused with its message.
+                                                    LogistikJobsTests.M(c, "meSQLArtikel").Text = "SELECT FROM"
+                                                End Sub)
+                                        Return New List(Of String)
+                                    End Function)
+        Dim shown = Messages()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+        Assert.Contains("Invalid SQL", shown)
+        Assert.True(CBool(DorlaVex.C_Data.Table("SELECT TO_EDIT FROM JALVEVIA_APP_KONFIG_KOPF WHERE ID_MODELS = 1").Rows(0)(0)))
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM JALVEVIA_APP_KONFIG WHERE ID_JALVEVIA_APP_KONFIG_KOPF = 1").Rows.Count)
+    End Sub
+End Class
