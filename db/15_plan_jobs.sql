@@ -81,3 +81,10 @@ CREATE TABLE ADR_ARB_LOHN_FREI_GUTHABEN (
     DATUM_ANDERUNG DATETIME NULL
 )
 GO
+-- Public holidays (F_KLR_SollStunden.Fill_Holiday: a holiday's day of the target hours' grid takes no hours).
+CREATE TABLE TSM_FEIERTAGE (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    DATUM DATETIME NULL,
+    KURZ NVARCHAR(255) NULL
+)
+GO

@@ -178,4 +178,40 @@ Public Class AppConfigJobsTests
         Assert.True(CBool(DorlaVex.C_Data.Table("SELECT TO_EDIT FROM JALVEVIA_APP_KONFIG_KOPF WHERE ID_MODELS = 1").Rows(0)(0)))
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM JALVEVIA_APP_KONFIG WHERE ID_JALVEVIA_APP_KONFIG_KOPF = 1").Rows.Count)
     End Sub
+    <Fact>
+    Public Sub F_KLR_SollStunden_TheDayGridSaved_OnlyItsYearsDaysChange()
+        ' Two years' target hours, each with 8 hours on 2 January.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO SOLLSTUNDEN_KOPF (JAHR, ID_ACL) VALUES (N'2026', 1), (N'2025', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO SOLLSTUNDEN (ID_SOLLSTUNDEN_KOPF, MONAT, TAG, STUNDEN) VALUES (1, 1, 2, 8), (2, 1, 2, 8)")
+        Dim failure As Exception = Nothing
+        Dim failures = InMainWindow(Function(f)
+                                        Using timer As New Timer With {.Interval = 100}
+                                            AddHandler timer.Tick, Sub()
+                                                                       Dim c = Application.OpenForms.OfType(Of CalneRio.F_KLR_SollStunden).FirstOrDefault
+                                                                       If c Is Nothing OrElse Not c.Visible Then Exit Sub
+                                                                       timer.Stop()
+                                                                       Try
+                                                                           ' The day grid's page, edit, 2 January emptied, 7.5 hours on 5 January, saved.
+                                                                           Dim tabs = CType(LogistikJobsTests.M(c, "xtcMain"), DevExpress.XtraTab.XtraTabControl)
+                                                                           tabs.SelectedTabPage = CType(LogistikJobsTests.M(c, "xtpStunden"), DevExpress.XtraTab.XtraTabPage)
+                                                                           LogistikJobsTests.M(c, "bbiBearbeiten").PerformClick()
+                                                                           Dim days = CType(CType(LogistikJobsTests.M(c, "gcStunden"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+                                                                           days.Select("TAG_NR = 2")(0)("TAG_STUNDEN_1") = DBNull.Value
+                                                                           days.Select("TAG_NR = 5")(0)("TAG_STUNDEN_1") = 7.5D
+                                                                           LogistikJobsTests.M(c, "bbiSpeichern").PerformClick()
+                                                                       Catch ex As Exception
+                                                                           failure = ex
+                                                                       End Try
+                                                                       c.Close()
+                                                                   End Sub
+                                            timer.Start()
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "SOLLSTUNDEN", 1, False)
+                                        End Using
+                                        Return New List(Of String)
+                                    End Function)
+        Dim shown = Messages()
+        Assert.True(failures.Count = 0 AndAlso failure Is Nothing, String.Join(Environment.NewLine, failures) & failure?.ToString & " messages: " & shown)
+        Dim rows = DorlaVex.C_Data.Table("SELECT ID_SOLLSTUNDEN_KOPF, MONAT, TAG, STUNDEN FROM SOLLSTUNDEN ORDER BY ID_SOLLSTUNDEN_KOPF, TAG")
+        Assert.Equal({"2 1 2 8", "1 1 5 7.5"}.OrderBy(Function(x) x), rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).OrderBy(Function(x) x))
+    End Sub
 End Class
