@@ -214,4 +214,27 @@ Public Class AppConfigJobsTests
         Dim rows = DorlaVex.C_Data.Table("SELECT ID_SOLLSTUNDEN_KOPF, MONAT, TAG, STUNDEN FROM SOLLSTUNDEN ORDER BY ID_SOLLSTUNDEN_KOPF, TAG")
         Assert.Equal({"2 1 2 8", "1 1 5 7.5"}.OrderBy(Function(x) x), rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).OrderBy(Function(x) x))
     End Sub
+    <Fact>
+    Public Sub F_OBRINO_AppConfig_AUserAssigned_Saved_ASecondOfTheSameNameRefused()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET APP_USERNAME = N'forst1' WHERE ID = 1")
+        Dim failures = InMainWindow(Function(f)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "OBRINO_APP_CONFIG", False)
+                                        Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_OBRINO_AppConfig).Single
+                                        ' New, named, the app user checked, saved; then a second of the same name.
+                                        For Each n In {"Revier Nord", "Revier Nord"}
+                                            LogistikJobsTests.M(c, "bbiNeu").PerformClick()
+                                            LogistikJobsTests.M(c, "uctName").Value = n
+                                            Dim users = CType(CType(LogistikJobsTests.M(c, "gcUsers"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+                                            users.Select("ID = 1")(0)("CHCK") = True
+                                            LogistikJobsTests.M(c, "bbiSpeichern").PerformClick()
+                                        Next
+                                        c.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Dim shown = Messages()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+        Assert.Contains("FE-SD-01", shown)
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_APP_KONFIG").Rows.Count)
+        Assert.Equal("1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_OBRINO_APP_KONFIG, ID_USERS FROM OBRINO_APP_KONFIG_USERS").Rows(0).ItemArray))
+    End Sub
 End Class
