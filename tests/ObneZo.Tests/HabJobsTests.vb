@@ -33,7 +33,7 @@ Public Class HabJobsTests
     End Function
 
     ''' <summary>pOpen runs in the main window as its node's action does; pStep runs on the form of type TF once it is shown.</summary>
-    Private Function InMain(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
+    Friend Shared Function InMain(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
         Dim failure As Exception = Nothing, opened As Boolean
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
@@ -66,7 +66,7 @@ Public Class HabJobsTests
         Return failure
     End Function
 
-    Private Shared Function Field(Of T)(o As Object, n As String) As T
+    Friend Shared Function Field(Of T)(o As Object, n As String) As T
         Dim ty = o.GetType()
         Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         If p IsNot Nothing Then Return CType(p.GetValue(o), T)
@@ -94,7 +94,7 @@ Public Class HabJobsTests
     End Sub
 
     ''' <summary>Types pText into a form field of the program and leaves it, as the user does.</summary>
-    Private Shared Sub Type(ByVal pField As Object, ByVal pText As String)
+    Friend Shared Sub Type(ByVal pField As Object, ByVal pText As String)
         Dim te As Control = CType(pField, Control).Controls.Find("teValue", True).Concat(CType(pField, Control).Controls.Find("txtValue", True)).First()
         te.Text = pText
         For Each c As Control In {te, CType(pField, Control)}
@@ -103,7 +103,7 @@ Public Class HabJobsTests
     End Sub
 
     ''' <summary>A single-stem grade with spruce and quality B; a cubic metre counts one to one; lots and piles named in an entry are made.</summary>
-    Private Shared Sub MasterRows()
+    Friend Shared Sub MasterRows()
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
                          "INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, EINZELSTAMM_CALC, ID_T_ME_STANDARD, STANDART) VALUES (N'ES', N'Einzelstamm', N'EINZEL', 1, 1, 1)",
                          "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
@@ -409,7 +409,7 @@ Public Class HabJobsTests
     End Sub
 
     ''' <summary>A notice whose pile P-1 (with a stored map) lies at a position; pStep runs on its pile map as F_BM opens it, the pile focused.</summary>
-    Private Function OnPileMap(ByVal pStep As Action(Of Global.ObneZo.F_BM_Map)) As Exception
+    Friend Shared Function OnPileMap(ByVal pStep As Action(Of Global.ObneZo.F_BM_Map)) As Exception
         For Each q In {"INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'BM-7', 1)",
                        "INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (14.45 48.14)')",
                        "INSERT INTO POLTER (NUMMER, ID_GEO_POSITION, BM_KARTE) VALUES (N'P-1', 1, X'FFD8FF')",

@@ -1,0 +1,151 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+Imports ObneZo.Tests.HabJobsTests
+
+''' <summary>
+''' Timber (issue 22, further): stack members deleted from the timber list's entry form, the serial change of notices.
+''' </summary>
+Public Class HabJobs2Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-habjobs2-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function Ids(ByVal pSql As String) As String
+        Return String.Join(" ", DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Function
+
+    <Fact>
+    Public Sub StackHead_GivenAPlainClass_ItsMembersDeletedWithTheirRows()
+        MasterRows()
+        For Each q In {"INSERT INTO T_KLST (ID, KURZ, LANG, IST_KSTUCK, IST_FSTUCK, LDNR) VALUES (1, N'K', N'Kopfstück', 1, 0, 1), (2, N'F', N'Folgestück', 0, 1, 2), (3, N'N', N'Normal', 0, 0, 3)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, ID_T_GKL, ID_T_KLST, ID_HAB_KLST, LAENGE, DM, MENGE, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 1, 1, 1, 10, 40, 1.26, 1.26, 1), (1, N'2', 1, 1, 1, 1, 1, 2, 1, 10, 30, 0.71, 0.71, 1), (1, N'3', 1, 1, 1, 1, 1, 2, 1, 10, 25, 0.49, 0.49, 1), (1, N'4', 1, 1, 1, 1, 1, NULL, NULL, 10, 35, 0.96, 0.96, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2), (3), (4)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS) VALUES (2, 1), (4, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; the stack head 1 changed to the plain class and saved; the user confirms.
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
+                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
+                Field(Of Object)(Field(Of Object)(hab, "ucHDS"), "uchKlst").ValueFillByID("3")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("SI-HE-11", Messages())
+        Assert.Equal("1 4|1 4|4|3", String.Join("|", Ids("SELECT ID FROM HAB ORDER BY ID"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ ORDER BY ID_HAB"),
+                                                  Ids("SELECT ID_HAB FROM HAB_RECH_DATA"), Ids("SELECT ID_T_KLST FROM HAB WHERE ID = 1")))
+    End Sub
+
+    ''' <summary>Notices 1-3 with an entry each (sold to the outgoing invoices' category), entry 2 invoiced; pStep runs on their serial change, all ticked, as the main window's item opens it.</summary>
+    Private Function OnSerialChange(ByVal pStep As Action(Of Global.ObneZo.F_BM_SerienAnderung)) As Exception
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1)",
+                       "INSERT INTO ADR (KURZ, NAME, KURZBEZEICHNUNG, ORT, UNZULASSIG) VALUES (N'HN', N'Holz Nord', N'HN', N'Kiel', 0), (N'SS', N'Säge Süd', N'SS', N'Ulm', 0)",
+                       "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'BM-1', 1), (N'BM-2', 1), (N'BM-3', 1)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 2, 2), (1, N'2', 1, 3, 3), (1, N'3', 1, 4, 4)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1), (2, 2), (3, 3)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1), (3, 1)",
+                       "INSERT INTO RECH_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'R-1', 1)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failure As Exception = Nothing
+        Using f As New Global.ObneZo.F_BM_SerienAnderung()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAlle").PerformClick()
+                        pStep(f)
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                End Sub))
+            f.Run(LanviVo.C_Rights.IsNodeReadOnly("BM"), "1,2,3")
+        End Using
+        Return failure
+    End Function
+
+    <Fact>
+    Public Sub SerialChange_Customer_SetOnTheTickedNoticesButNotOnAnInvoicedOne()
+        ' The program asks to go on without the invoiced notice; the customer is found in the address search and chosen.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim s = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault(Function(x) x.Visible)
+                               If s Is Nothing Then Exit Sub
+                               t.Stop()
+                               Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse")
+                               gv.FindFilterText = "süd"
+                               Field(Of DevExpress.XtraBars.BarButtonItem)(s, "bbiAuswahl").PerformClick()
+                               If s.Visible Then s.Close()
+                           End Sub
+        t.Start()
+        Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiKunde").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("SI-BM-05", Messages())
+        Assert.Equal("2  2|2  2", String.Join("|", Ids("SELECT ID_ADR_KU FROM BM_KOPF ORDER BY ID"), Ids("SELECT ID_ADR FROM HAB_RECH_DATA ORDER BY ID_HAB")))
+    End Sub
+
+    <Fact>
+    Public Sub PileMap_AddLine_RefusedWithOnePoint_ThenStoredWithThePile()
+        ' In the drawing dialog the user clicks one point and saves, then a second point and saves.
+        Dim refused As String = "", busy As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
+                               If busy OrElse d Is Nothing OrElse Not d.Visible Then Exit Sub
+                               busy = True
+                               Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
+                               For Each x In {map.Width \ 3, map.Width * 2 \ 3}
+                                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, x, map.Height \ 2, 0)})
+                                   Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                                   If refused = "" Then refused = Messages()
+                               Next
+                           End Sub
+        t.Start()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddLine").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-GM-09", refused)
+        Assert.Equal("1 LINESTRING 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT POLTER_GEO.ID_POLTER, POLTER_GEO.TYP, COUNT(GEO_POSITION.ID) FROM POLTER_GEO LEFT JOIN GEO_POSITION ON GEO_POSITION.ID = POLTER_GEO.ID_GEO_POSITION GROUP BY POLTER_GEO.ID_POLTER, POLTER_GEO.TYP").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub PileMap_Clipboard_HoldsTheMapAsShown()
+        Dim held As Boolean
+        Dim failure = OnPileMap(Sub(f)
+                                    Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiZwischenablage").PerformClick()
+                                    held = Clipboard.ContainsImage()
+                                End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("IN-GM-09", Messages())
+        Assert.True(held)
+    End Sub
+
+End Class
