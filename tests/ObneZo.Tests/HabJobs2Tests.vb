@@ -62,7 +62,7 @@ Public Class HabJobs2Tests
 
     ''' <summary>Notices 1-3 with an entry each (sold to the outgoing invoices' category), entry 2 invoiced; pStep runs on their serial change, all ticked, as the main window's item opens it.</summary>
     Private Function OnSerialChange(ByVal pStep As Action(Of Global.ObneZo.F_BM_SerienAnderung)) As Exception
-        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1)",
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG, IST_RECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
                        "INSERT INTO ADR (KURZ, NAME, KURZBEZEICHNUNG, ORT, UNZULASSIG) VALUES (N'HN', N'Holz Nord', N'HN', N'Kiel', 0), (N'SS', N'Säge Süd', N'SS', N'Ulm', 0)",
                        "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)",
                        "INSERT INTO BM_KOPF (NAME, ID_ACL) VALUES (N'BM-1', 1), (N'BM-2', 1), (N'BM-3', 1)",
@@ -146,6 +146,25 @@ Public Class HabJobs2Tests
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.Contains("IN-GM-09", Messages())
         Assert.True(held)
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_Contract_ChosenPerNotice_ItsDeliveryTypeFollows()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_LIEFERART (KURZ, LANG) VALUES (N'FH', N'frei Halde')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS, ID_ACL, DATUM_FREIGABE, ID_T_LIEFERART) VALUES (N'V-1', 1, 1, '2026-01-05', 1)")
+        ' A released open contract of the outgoing category; the user picks it for each notice in the contract choice.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim v = Application.OpenForms.OfType(Of Global.ObneZo.F_Vertrag_Auswahl)().FirstOrDefault(Function(x) x.Visible)
+                               If v Is Nothing Then Exit Sub
+                               Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(v, "gvMain").FocusedRowHandle = 0
+                               Field(Of DevExpress.XtraBars.BarButtonItem)(v, "bbiAuswahl").PerformClick()
+                           End Sub
+        t.Start()
+        Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiVertrag").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("1 1| |1 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_VERTRAG_KOPF, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString)))
     End Sub
 
 End Class
