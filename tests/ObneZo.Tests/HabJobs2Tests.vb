@@ -167,4 +167,36 @@ Public Class HabJobs2Tests
         Assert.Equal("1 1| |1 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_VERTRAG_KOPF, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub Entry_DeletedFromTheList_WithItsRows_AnInvoicedOneRefused()
+        MasterRows()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, ID_T_GKL, LAENGE, DM, MENGE, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 1, 10, 40, 1.26, 1.26, 1), (1, N'2', 1, 1, 1, 1, 1, 10, 30, 0.71, 0.71, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)",
+                       "INSERT INTO RECH_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'R-1', 1)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; Löschen on the invoiced entry 2, then on entry 1; the user confirms.
+        Dim refused As String = ""
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
+                For Each id In {2, 1}
+                    gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = id)
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiLoschen").PerformClick()
+                    If refused = "" Then refused = Messages()
+                Next
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-HE-08", refused)
+        Assert.Contains("SI-GL-02", Messages())
+        Assert.Equal("2|2|2", String.Join("|", Ids("SELECT ID FROM HAB"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ"), Ids("SELECT ID_HAB FROM HAB_RECH_DATA")))
+    End Sub
+
 End Class
