@@ -199,4 +199,31 @@ Public Class HabJobs2Tests
         Assert.Equal("2|2|2", String.Join("|", Ids("SELECT ID FROM HAB"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ"), Ids("SELECT ID_HAB FROM HAB_RECH_DATA")))
     End Sub
 
+    <Fact>
+    Public Sub SerialChange_BuyersPrint_WrittenForTheNoticesWithTimber_OneWithoutRefused()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the report's data: this test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim shown As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim v = Application.OpenForms.OfType(Of CalneRio.F_ViewerPdf)().FirstOrDefault(Function(x) x.Visible)
+                               If v Is Nothing Then Exit Sub
+                               shown = True ' the printed PDF shown, closed
+                               v.Close()
+                           End Sub
+        t.Start()
+        ' Notice 3's entry taken off it; the buyer's print of the ticked notices, with the built-in report.
+        Dim failure = OnSerialChange(Sub(f)
+                                         DorlaVex.C_Data.ExecuteSQL("DELETE FROM BM_HAB WHERE ID_BM_KOPF = 3")
+                                         Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiDruckKunde").PerformClick()
+                                     End Sub)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.True(shown)
+        Assert.Contains("FE-BM-09", Messages())
+        Assert.Equal("1 2", Ids("SELECT ID_BM_KOPF FROM BM_KOPF_DOKUMENTE WHERE KUNDE_DOKUMENT IS NOT NULL ORDER BY ID_BM_KOPF"))
+        Assert.Single(Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
 End Class
