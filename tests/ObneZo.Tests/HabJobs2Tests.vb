@@ -91,20 +91,25 @@ Public Class HabJobs2Tests
         Return failure
     End Function
 
-    <Fact>
-    Public Sub SerialChange_Customer_SetOnTheTickedNoticesButNotOnAnInvoicedOne()
-        ' The program asks to go on without the invoiced notice; the customer is found in the address search and chosen.
+    ''' <summary>A timer that finds pFind in the address search the program opens and chooses the address found.</summary>
+    Private Shared Function AddressChosen(ByVal pFind As String) As Timer
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim s = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault(Function(x) x.Visible)
                                If s Is Nothing Then Exit Sub
                                t.Stop()
-                               Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse")
-                               gv.FindFilterText = "süd"
+                               Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse").FindFilterText = pFind
                                Field(Of DevExpress.XtraBars.BarButtonItem)(s, "bbiAuswahl").PerformClick()
                                If s.Visible Then s.Close()
                            End Sub
         t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub SerialChange_Customer_SetOnTheTickedNoticesButNotOnAnInvoicedOne()
+        ' The program asks to go on without the invoiced notice; the customer is found in the address search and chosen.
+        Dim t = AddressChosen("süd")
         Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiKunde").PerformClick())
         t.Dispose()
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
@@ -224,6 +229,16 @@ Public Class HabJobs2Tests
         Assert.Contains("FE-BM-09", Messages())
         Assert.Equal("1 2", Ids("SELECT ID_BM_KOPF FROM BM_KOPF_DOKUMENTE WHERE KUNDE_DOKUMENT IS NOT NULL ORDER BY ID_BM_KOPF"))
         Assert.Single(Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_Forwarder_SetOnAllTickedNotices()
+        ' The forwarder is found in the address search and chosen; an invoiced notice takes it too.
+        Dim t = AddressChosen("süd")
+        Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiFrachter").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("2 2 2", Ids("SELECT ID_ADR_TRANS FROM BM_KOPF ORDER BY ID"))
     End Sub
 
 End Class
