@@ -241,4 +241,37 @@ Public Class HabJobs2Tests
         Assert.Equal("2 2 2", Ids("SELECT ID_ADR_TRANS FROM BM_KOPF ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub Pile_DeletedFromThePileGrid_WithItsEntries_OneWithAnInvoicedEntryRefused()
+        MasterRows()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P1', 1), (N'P2', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_POLTER, NUMMER, STK, MENGE, KUBATUR) VALUES (1, 1, N'1', 1, 2, 2), (1, 1, N'2', 1, 3, 3), (1, 2, N'3', 1, 4, 4)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2), (3)",
+                       "INSERT INTO RECH_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'R-1', 1)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 3)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the pile tab's map
+        ' The list opened with the node's Bearbeiten; Löschen on pile P2 (its entry invoiced), then on P1; the user confirms.
+        Dim refused As String = ""
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPolterdaten")
+                Dim tab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(Field(Of Object)(tab, "objGrid"), "gvPolterdaten")
+                For Each id In {2, 1}
+                    gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = id)
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiLoschen").PerformClick()
+                    If refused = "" Then refused = Messages()
+                Next
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-HE-07", refused)
+        Assert.Contains("SI-HE-01", Messages())
+        Assert.Equal("2|3|3", String.Join("|", Ids("SELECT ID FROM POLTER"), Ids("SELECT ID FROM HAB"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ")))
+    End Sub
+
 End Class
