@@ -274,4 +274,36 @@ Public Class HabJobs2Tests
         Assert.Equal("2|3|3", String.Join("|", Ids("SELECT ID FROM POLTER"), Ids("SELECT ID FROM HAB"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ")))
     End Sub
 
+    <Fact>
+    Public Sub Lot_DeletedFromTheLotTab_WithItsEntries_OneWithAnInvoicedEntryRefused()
+        MasterRows()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB_LOS_KOPF (ID_HAB_KOPF, LOSNR) VALUES (1, N'L1'), (1, N'L2')",
+                       "INSERT INTO HAB_LOS_KOPF_DOKUMENTE (ID_HAB_LOS_KOPF, DOKUMENT) VALUES (1, N'a.pdf')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_LOS_KOPF, NUMMER, STK, MENGE, KUBATUR) VALUES (1, 1, N'1', 1, 2, 2), (1, 1, N'2', 1, 3, 3), (1, 2, N'3', 1, 4, 4)",
+                       "INSERT INTO RECH_KOPF (NUMMER, ID_T_KAT_ADRESS) VALUES (N'R-1', 1)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 3)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; Löschen on lot L2 (its entry invoiced), then on L1; the user confirms.
+        Dim refused As String = ""
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpLosdaten")
+                Dim tab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(tab, "gvLosdaten")
+                For Each id In {2, 1}
+                    gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = id)
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiLoschen").PerformClick()
+                    If refused = "" Then refused = Messages()
+                Next
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-HE-06", refused)
+        Assert.Contains("SI-HE-01", Messages())
+        Assert.Equal("2|3|", String.Join("|", Ids("SELECT ID FROM HAB_LOS_KOPF"), Ids("SELECT ID FROM HAB"), Ids("SELECT ID FROM HAB_LOS_KOPF_DOKUMENTE")))
+    End Sub
+
 End Class
