@@ -1,0 +1,80 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24, logistics (further): the transport assistant and planning, deleting transport orders, delivery notes and
+''' acceptance slips, opened as the main window opens them on rows the tests make, behind the licence check.
+''' </summary>
+Public Class LogistikJobs2Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("logistik-jobs2-")
+    End Sub
+
+    ''' <summary>In the main window on node pNode: pStep; what it throws fails the test.</summary>
+    Private Sub InNode(ByVal pNode As String, ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb))
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, pNode)
+                                        pStep(f)
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+    End Sub
+
+    ''' <summary>pStep on the dialog of type T once it is shown (the ribbon item's action waits for it); what it throws is kept.</summary>
+    Private Shared Function OnDialog(Of T As Form)(ByVal pStep As Action(Of T), ByVal pFailure As List(Of Exception)) As Timer
+        Dim tm As New Timer With {.Interval = 300}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    pStep(d)
+                                Catch ex As Exception
+                                    pFailure.Add(ex)
+                                End Try
+                                If d.Visible Then d.Close()
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    <Fact>
+    Public Sub TransportAssistant_FromADeliveryConfirmation_MakesATransportOrder()
+        NumberFormat("TRANSPORT", "TA-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, MENGE, ID_T_ME, ID_ADR_KUNDE, ID_ADR_LIEFERANT, ID_ADR_LOGISTIKKOORDINATOR, ID_ACL_ORG, IST_VORLAGE, DATUM_FREIGABE, DATUM_VON, DATUM_BIS) VALUES (N'DC-001', 30, 1, 1, 1, 1, 1, 0, GETDATE(), '2026-03-02', '2026-03-06')")
+        Dim failure As New List(Of Exception)
+        InNode("TRANS_AUF", Sub(f)
+                                Dim tm = OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_Assistant)(
+                                    Sub(a)
+                                        ' The selection tree's first group (the confirmation's number) lists it.
+                                        Dim tl = CType(LogistikJobsTests.M(a, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                        tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                        Dim gv = CType(LogistikJobsTests.M(a, "gvData"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        Assert.Equal(1, gv.DataRowCount)
+                                        LogistikJobsTests.Click(a, "bbiAddAll")
+                                        Assert.Equal(1, CType(LogistikJobsTests.M(LogistikJobsTests.M(a, "ucTa"), "GridView"), DevExpress.XtraGrid.Views.Grid.GridView).DataRowCount)
+                                        LogistikJobsTests.Click(a, "bbiSpeichern")
+                                        Assert.False(a.Visible)
+                                    End Sub, failure)
+                                LogistikJobsTests.Click(f, "bbiTAAssistantAusDC")
+                                tm.Dispose()
+                            End Sub)
+        If failure.Count > 0 Then Throw New Exception("in the assistant; messages: " & Messages(), failure(0))
+        Assert.Equal("", Messages())
+        Dim r = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_ANLIEFERBESTAETIGUNG FROM TRANSPORTAUFTRAG").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("TA-001", r("NUMMER").ToString)
+        Assert.Equal(30D, CDec(r("MENGE")))
+        Assert.Equal(1, CInt(r("ID_ANLIEFERBESTAETIGUNG")))
+    End Sub
+
+    ''' <summary>A number format for pModul's records.</summary>
+    Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("M", 50, pModul), DorlaVex.C_Data.ParBindNVarCh("F", 100, pFormat)})
+    End Sub
+
+End Class
