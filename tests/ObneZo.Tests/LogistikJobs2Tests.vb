@@ -71,6 +71,25 @@ Public Class LogistikJobs2Tests
         Assert.Equal(1, CInt(r("ID_ANLIEFERBESTAETIGUNG")))
     End Sub
 
+    <Fact>
+    Public Sub TransportOrderDeliveryNoteAcceptanceSlip_Deleted_AsTheirNodesLoeschenDoes()
+        ' An order, its delivery note with a line and the note's acceptance slip with a line.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, IST_VORLAGE) VALUES (N'TA-001', 25, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, ID_TRANSPORTAUFTRAG, IST_VORLAGE) VALUES (N'LS-001', 25, 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG) VALUES (1, 25, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, ID_LIEFERSCHEIN, ID_TRANSPORTAUFTRAG, IST_VORLAGE) VALUES (N'AN-001', 25, 1, 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN_DETAIL (ID_ANNAHMESCHEIN, MENGE, ORDNUNG) VALUES (1, 25, 1)")
+        ' The order is refused while a delivery note refers to it.
+        Assert.False(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "TRANS_AUF", "1"))
+        Assert.Contains("FE-LG-16", Messages())
+        For Each n In {"ANNAHMESCHEIN", "LIEFERSCHEIN", "TRANS_AUF"}
+            Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, n, "1"), n & ": " & Messages())
+        Next
+        For Each t In {"ANNAHMESCHEIN", "ANNAHMESCHEIN_DETAIL", "LIEFERSCHEIN", "LIEFERSCHEIN_DETAIL", "TRANSPORTAUFTRAG"}
+            Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0)))
+        Next
+    End Sub
+
     ''' <summary>A number format for pModul's records.</summary>
     Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
