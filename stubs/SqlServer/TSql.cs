@@ -88,6 +88,13 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // The customer's function cust_f_wfp_TSP_TRANSPORTMITTEL_HOLZART_MENGE(wood kind, means of transport, contract, unit,
+            // wood sort): what one load carries, from TSP_TRANSPORTMITTEL_HOLZART_MENGE (a row without wood kind, sort or unit
+            // fits any); the contract is taken and not used.
+            s = Regex.Replace(s, @"\bcust_f_wfp_TSP_TRANSPORTMITTEL_HOLZART_MENGE\s*\(((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+)\)", m =>
+                "(SELECT MAX(tsql_tm.MENGE) FROM TSP_TRANSPORTMITTEL_HOLZART_MENGE tsql_tm WHERE tsql_tm.ID_T_TRANSPORTMITTEL = " + m.Groups[2].Value
+                + " AND (tsql_tm.ID_T_HOLZART IS NULL OR tsql_tm.ID_T_HOLZART = " + m.Groups[1].Value + ") AND (tsql_tm.ID_T_ME IS NULL OR tsql_tm.ID_T_ME = "
+                + m.Groups[4].Value + ") AND (tsql_tm.ID_T_HOLZSORTE IS NULL OR tsql_tm.ID_T_HOLZSORTE = " + m.Groups[5].Value + "))", I);
             // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
             s = Regex.Replace(s, @",\s*(\w+)\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"

@@ -58,17 +58,48 @@ Public Class LogistikJobs2Tests
                                         LogistikJobsTests.Click(a, "bbiAddAll")
                                         Assert.Equal(1, CType(LogistikJobsTests.M(LogistikJobsTests.M(a, "ucTa"), "GridView"), DevExpress.XtraGrid.Views.Grid.GridView).DataRowCount)
                                         LogistikJobsTests.Click(a, "bbiSpeichern")
+                                        Assert.Equal("", Messages())
                                         Assert.False(a.Visible)
                                     End Sub, failure)
                                 LogistikJobsTests.Click(f, "bbiTAAssistantAusDC")
                                 tm.Dispose()
                             End Sub)
         If failure.Count > 0 Then Throw New Exception("in the assistant; messages: " & Messages(), failure(0))
-        Assert.Equal("", Messages())
         Dim r = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_ANLIEFERBESTAETIGUNG FROM TRANSPORTAUFTRAG").Rows.Cast(Of DataRow).Single()
         Assert.Equal("TA-001", r("NUMMER").ToString)
         Assert.Equal(30D, CDec(r("MENGE")))
         Assert.Equal(1, CInt(r("ID_ANLIEFERBESTAETIGUNG")))
+    End Sub
+
+    <Fact>
+    Public Sub TransportAssistant_FromAWoodReadyNotice_SplitsItIntoLoads()
+        NumberFormat("TRANSPORT", "TA-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
+        ' A lorry, the means offered first, carries 25 fm a load.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL (KURZ, LANG, STANDART) VALUES (N'LKW', N'Lastwagen', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_TRANSPORTMITTEL_HOLZART_MENGE (ID_T_TRANSPORTMITTEL, ID_T_ME, MENGE) VALUES (1, 1, 25)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, ID_T_ME, ID_ADR_KUNDE, ID_ADR_LIEFERANT, ID_ADR_LOGISTIKKOORDINATOR, ID_ADR_LIEFERUNG, ID_ACL_ORG, IST_VORLAGE, DATUM_FREIGABE, DATUM_VON, DATUM_BIS) VALUES (N'BM-001', 60, 1, 1, 1, 1, 1, 1, 0, GETDATE(), '2026-03-02', '2026-03-06')")
+        Dim failure As New List(Of Exception)
+        InNode("TRANS_AUF", Sub(f)
+                                Dim tm = OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_Assistant)(
+                                    Sub(a)
+                                        Dim tl = CType(LogistikJobsTests.M(a, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                        tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                        ' The quantity asked for: the whole 60 fm.
+                                        Dim q = OnDialog(Of Global.ObneZo.F_ImputMengeAnzahl)(Sub(d) d.DialogResult = DialogResult.OK, failure)
+                                        LogistikJobsTests.Click(a, "bbiAddAll")
+                                        q.Dispose()
+                                        LogistikJobsTests.Click(a, "bbiSpeichern")
+                                        Assert.Equal("", Messages())
+                                        Assert.False(a.Visible)
+                                    End Sub, failure)
+                                LogistikJobsTests.Click(f, "bbiTAAssistantAusBM")
+                                tm.Dispose()
+                            End Sub)
+        If failure.Count > 0 Then Throw New Exception("in the assistant; messages: " & Messages(), failure(0))
+        Dim t = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_BEREITSMELDUNG, ID_T_TRANSPORTMITTEL FROM TRANSPORTAUFTRAG ORDER BY ID").Rows.Cast(Of DataRow)
+        Assert.Equal({"TA-001|25|1|1", "TA-002|25|1|1", "TA-003|10|1|1"}, t.Select(Function(r) r(0).ToString & "|" & CDec(r(1)).ToString("0") & "|" & r(2).ToString & "|" & r(3).ToString).ToArray())
     End Sub
 
     <Fact>
