@@ -211,9 +211,8 @@ Public Class C_BririvoBereitstellung
         ' the selected IDs exists, doIt stays True and the form is still shown.
         For j As Integer = 0 To dt.Rows.Count - 1
             Dim ID As Integer = dt.Rows(j)("ID")
-            doIt = c_mdiRun.RunF_BRIRIVO_BM_isOpen(ID)
             dt.Rows(j)("ID") = ID
-            If doIt _
+            If c_mdiRun.RunF_BRIRIVO_BM_isOpen(ID) _
                OrElse Not LanviVo.C_Lock.LockOn("ID_BEREITSMELDUNG", dt.Rows(j)("ID")) Then
                 doIt = False
                 Exit For

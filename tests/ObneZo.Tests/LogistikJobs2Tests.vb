@@ -121,6 +121,35 @@ Public Class LogistikJobs2Tests
         Next
     End Sub
 
+    <Fact>
+    Public Sub WoodReadyNotices_SerialChange_SetsTheExternalNumberOfEverySelectedNotice()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, IST_VORLAGE) VALUES (N'BM-001', 0), (N'BM-002', 0)")
+        Dim failure As New List(Of Exception)
+        InNode("BER_MEL", Sub(f)
+                              CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                              ' The field chooser: the external number (the form's field key 3) chosen.
+                              Dim c = OnDialog(Of CalneRio.F_ColumnSelect)(
+                                  Sub(d)
+                                      Dim tl = CType(LogistikJobsTests.M(LogistikJobsTests.M(d, "UcColumnSelect1"), "tlFields"), DevExpress.XtraTreeList.TreeList)
+                                      tl.Selection.Clear()
+                                      tl.Selection.Add(tl.FindNodes(Function(n) CStr(n.Tag) = "GENCOL3").Single())
+                                      CType(LogistikJobsTests.M(LogistikJobsTests.M(d, "UcColumnSelect1"), "bAppendSelected"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                      LogistikJobsTests.Click(d, "bbiSpeichern")
+                                  End Sub, failure)
+                              Dim a = OnDialog(Of Global.ObneZo.F_BRIRIVO_BM_Anderung)(
+                                  Sub(d)
+                                      LogistikJobsTests.M(LogistikJobsTests.M(d, "ucBM"), "uctNummerExtern").Value = "EXT-7"
+                                      LogistikJobsTests.Click(d, "bbiSerienAnderung")
+                                      Assert.Contains("IN-G1-20", Messages())
+                                  End Sub, failure)
+                              LogistikJobsTests.Click(f, "bbiLogistikSerienAnder")
+                              c.Dispose()
+                              a.Dispose()
+                          End Sub)
+        If failure.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failure(0))
+        Assert.Equal("EXT-7,EXT-7", String.Join(",", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
     ''' <summary>A number format for pModul's records.</summary>
     Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
