@@ -81,10 +81,12 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bSplit\s*\(\s*([^()]+?)\s*\)", "(WITH RECURSIVE tsql_split(v, rest) AS (SELECT NULL, $1 || ',' UNION ALL "
                 + "SELECT trim(substr(rest, 1, instr(rest, ',') - 1)), substr(rest, instr(rest, ',') + 1) FROM tsql_split WHERE rest <> '') "
                 + "SELECT CASE WHEN CAST(v AS INTEGER) || '' = v THEN CAST(v AS INTEGER) ELSE v END AS ID FROM tsql_split WHERE v IS NOT NULL AND v <> '')", I);
-            // The database's functions f_midetor_VERTRAG_MENGEN_OFFEN_ZUGEORDNET/_VERRECHNET(line, organisation): what of a
+            // The database's function f_wfp_VERTRAG_MENGEN_MENGE(line, organisation): a contract's quantity line's quantity.
+            s = Regex.Replace(s, @"\bf_wfp_VERTRAG_MENGEN_MENGE\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", "(SELECT tsql_vm.MENGE FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = $1)", I);
+            // The database's functions f_midetor_/f_wfp_VERTRAG_MENGEN_OFFEN_ZUGEORDNET/_VERRECHNET(line, organisation): what of a
             // contract's quantity line is still open: its quantity less the lots assigned to it (HAB_RECH_DATA), or less those
             // of them that an invoice holds (RECH_HOLZ_HAB). The organisation is taken and not used: a line's lots count in all.
-            s = Regex.Replace(s, @"\bf_midetor_VERTRAG_MENGEN_OFFEN_(ZUGEORDNET|VERRECHNET)\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", m =>
+            s = Regex.Replace(s, @"\bf_(?:midetor|wfp)_VERTRAG_MENGEN_OFFEN_(ZUGEORDNET|VERRECHNET)\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", m =>
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);

@@ -150,6 +150,47 @@ Public Class LogistikJobs2Tests
         Assert.Equal("EXT-7,EXT-7", String.Join(",", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub TransportAssistant_FromAWoodOwnersContract_MakesOrdersOfItsQuantityLine()
+        NumberFormat("TRANSPORT", "TA-XXX")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, IST_LOGISTIKKOORDINATOR) VALUES (N'10', N'Wald Ost', N'Wald Ost', 1), (N'20', N'Säge Nord', N'Säge Nord', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 0), (N'KU', N'Kunde', N'KUNDE', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL (KURZ, LANG, STANDART) VALUES (N'LKW', N'Lastwagen', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_TRANSPORTMITTEL_HOLZART_MENGE (ID_T_TRANSPORTMITTEL, ID_T_ME, MENGE) VALUES (1, 1, 25)")
+        ' A released wood owner's contract with a line of 50 fm spruce, sold on through a customer's contract.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS, ID_ADR_KU, ID_ACL, ID_ACL_ORG, DATUM_FREIGABE, DATUM_LIEFER_VON, DATUM_LIEFER_BIS) VALUES (N'V-7', 1, 1, 1, 1, GETDATE(), '2026-03-02', '2026-03-06'), (N'K-1', 2, 2, 1, 1, NULL, NULL, NULL)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF_KV (ID_VERTRAG_KOPF_KV, ID_VERTRAG_KOPF) VALUES (1, 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, ORDNUNG, BEZEICHNUNG, MENGE, ID_T_ME, SELEKTION_NG) VALUES (1, 1, N'Fichte', 50, 1, N'57|8|FI')")
+        Dim failure As New List(Of Exception)
+        InNode("TRANS_AUF", Sub(f)
+                                Dim tm = OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_Assistant)(
+                                    Sub(a)
+                                        Dim tl = CType(LogistikJobsTests.M(a, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                        tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                        ' The quantity asked for: the line's open 50 fm.
+                                        Dim q = OnDialog(Of Global.ObneZo.F_ImputMengeAnzahl)(Sub(d) d.DialogResult = DialogResult.OK, failure)
+                                        LogistikJobsTests.Click(a, "bbiAddAll")
+                                        q.Dispose()
+                                        Dim gv = CType(LogistikJobsTests.M(LogistikJobsTests.M(a, "ucTa"), "GridView"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        ' Saved without a customer: refused.
+                                        LogistikJobsTests.Click(a, "bbiSpeichern")
+                                        Assert.Contains("FE-GL-49", Messages())
+                                        For i = 0 To gv.DataRowCount - 1
+                                            gv.SetRowCellValue(i, "ID_ADR_KUNDE", 2)
+                                        Next
+                                        LogistikJobsTests.Click(a, "bbiSpeichern")
+                                        Assert.Equal("", Messages())
+                                        Assert.False(a.Visible)
+                                    End Sub, failure)
+                                LogistikJobsTests.Click(f, "bbiTAAssistantAusWB")
+                                tm.Dispose()
+                            End Sub)
+        If failure.Count > 0 Then Throw New Exception("in the assistant; messages: " & Messages(), failure(0))
+        Dim t = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_VERTRAG_KOPF, ID_VERTRAG_MENGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID").Rows.Cast(Of DataRow)
+        Assert.Equal({"TA-001|25|1|1|2", "TA-002|25|1|1|2"}, t.Select(Function(r) r(0).ToString & "|" & CDec(r(1)).ToString("0") & "|" & r(2).ToString & "|" & r(3).ToString & "|" & r(4).ToString).ToArray())
+    End Sub
+
     ''' <summary>A number format for pModul's records.</summary>
     Private Shared Sub NumberFormat(ByVal pModul As String, ByVal pFormat As String)
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (@M, @F, 0, 1)",
