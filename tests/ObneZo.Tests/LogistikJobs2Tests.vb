@@ -121,33 +121,47 @@ Public Class LogistikJobs2Tests
         Next
     End Sub
 
-    <Fact>
-    Public Sub WoodReadyNotices_SerialChange_SetsTheExternalNumberOfEverySelectedNotice()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, IST_VORLAGE) VALUES (N'BM-001', 0), (N'BM-002', 0)")
+    ''' <summary>Both notices changed together from the node's serial change: the form's field pKey chosen, its control pControl given pValue, the change run; the messages shown.</summary>
+    Private Function ChangeNotices(ByVal pKey As String, ByVal pControl As String, ByVal pValue As String) As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE) VALUES (N'BM-001', 30, 0), (N'BM-002', 40, 0)")
         Dim failure As New List(Of Exception)
+        Dim shown As String = ""
         InNode("BER_MEL", Sub(f)
                               CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
-                              ' The field chooser: the external number (the form's field key 3) chosen.
                               Dim c = OnDialog(Of CalneRio.F_ColumnSelect)(
                                   Sub(d)
                                       Dim tl = CType(LogistikJobsTests.M(LogistikJobsTests.M(d, "UcColumnSelect1"), "tlFields"), DevExpress.XtraTreeList.TreeList)
                                       tl.Selection.Clear()
-                                      tl.Selection.Add(tl.FindNodes(Function(n) CStr(n.Tag) = "GENCOL3").Single())
+                                      tl.Selection.Add(tl.FindNodes(Function(n) CStr(n.Tag) = "GENCOL" & pKey).Single())
                                       CType(LogistikJobsTests.M(LogistikJobsTests.M(d, "UcColumnSelect1"), "bAppendSelected"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                                       LogistikJobsTests.Click(d, "bbiSpeichern")
                                   End Sub, failure)
                               Dim a = OnDialog(Of Global.ObneZo.F_BRIRIVO_BM_Anderung)(
                                   Sub(d)
-                                      LogistikJobsTests.M(LogistikJobsTests.M(d, "ucBM"), "uctNummerExtern").Value = "EXT-7"
+                                      LogistikJobsTests.M(LogistikJobsTests.M(d, "ucBM"), pControl).Value = pValue
                                       LogistikJobsTests.Click(d, "bbiSerienAnderung")
-                                      Assert.Contains("IN-G1-20", Messages())
+                                      shown = Messages()
                                   End Sub, failure)
                               LogistikJobsTests.Click(f, "bbiLogistikSerienAnder")
                               c.Dispose()
                               a.Dispose()
                           End Sub)
-        If failure.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failure(0))
+        If failure.Count > 0 Then Throw New Exception("in the serial change; messages: " & shown, failure(0))
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub WoodReadyNotices_SerialChange_SetsTheExternalNumberOfEverySelectedNotice()
+        Assert.Contains("IN-G1-20", ChangeNotices("3", "uctNummerExtern", "EXT-7"))
         Assert.Equal("EXT-7,EXT-7", String.Join(",", DorlaVex.C_Data.Table("SELECT NUMMER_EXTERN FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNotices_SerialChange_RequiredQuantityEmptied_IsRefused()
+        Dim shown = ChangeNotices("14", "ucnGesamtMenge", "")
+        Assert.Contains("FE-GL-49", shown)
+        Assert.DoesNotContain("IN-G1-20", shown)
+        Assert.Equal("30,40", String.Join(",", DorlaVex.C_Data.Table("SELECT MENGE_GESAMT FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0"))))
     End Sub
 
     <Fact>
