@@ -85,13 +85,22 @@ namespace Microsoft.Data.SqlClient
             // row a day (WEEK_DAY, the date; WEEK_NR, 1 for Monday to 5 for Friday).
             s = Regex.Replace(s, @"\bf_midetor_WORKING_WEEK_DAYS\s*\(\s*([^()]+?)\s*\)", "(WITH RECURSIVE tsql_wwd(WEEK_NR) AS (SELECT 1 UNION ALL SELECT WEEK_NR + 1 FROM tsql_wwd WHERE WEEK_NR < 5) "
                 + "SELECT tsql_dateadd('day', WEEK_NR - 1 - (CAST(strftime('%w', tsql_convert('date', $1)) AS INTEGER) + 6) % 7, tsql_convert('date', $1)) AS WEEK_DAY, WEEK_NR FROM tsql_wwd)", I);
-            // The database's functions f_midetor_VERTRAG_MENGEN_OFFEN_ZUGEORDNET/_VERRECHNET(line, organisation): what of a
+            // The database's function f_wfp_VERTRAG_MENGEN_MENGE(line, organisation): a contract's quantity line's quantity.
+            s = Regex.Replace(s, @"\bf_wfp_VERTRAG_MENGEN_MENGE\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", "(SELECT tsql_vm.MENGE FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = $1)", I);
+            // The database's functions f_midetor_/f_wfp_VERTRAG_MENGEN_OFFEN_ZUGEORDNET/_VERRECHNET(line, organisation): what of a
             // contract's quantity line is still open: its quantity less the lots assigned to it (HAB_RECH_DATA), or less those
             // of them that an invoice holds (RECH_HOLZ_HAB). The organisation is taken and not used: a line's lots count in all.
-            s = Regex.Replace(s, @"\bf_midetor_VERTRAG_MENGEN_OFFEN_(ZUGEORDNET|VERRECHNET)\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", m =>
+            s = Regex.Replace(s, @"\bf_(?:midetor|wfp)_VERTRAG_MENGEN_OFFEN_(ZUGEORDNET|VERRECHNET)\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", m =>
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // The customer's function cust_f_wfp_TSP_TRANSPORTMITTEL_HOLZART_MENGE(wood kind, means of transport, contract, unit,
+            // wood sort): what one load carries, from TSP_TRANSPORTMITTEL_HOLZART_MENGE (a row without wood kind, sort or unit
+            // fits any); the contract is taken and not used.
+            s = Regex.Replace(s, @"\bcust_f_wfp_TSP_TRANSPORTMITTEL_HOLZART_MENGE\s*\(((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+),((?:[^(),]|\([^()]*\))+)\)", m =>
+                "(SELECT MAX(tsql_tm.MENGE) FROM TSP_TRANSPORTMITTEL_HOLZART_MENGE tsql_tm WHERE tsql_tm.ID_T_TRANSPORTMITTEL = " + m.Groups[2].Value
+                + " AND (tsql_tm.ID_T_HOLZART IS NULL OR tsql_tm.ID_T_HOLZART = " + m.Groups[1].Value + ") AND (tsql_tm.ID_T_ME IS NULL OR tsql_tm.ID_T_ME = "
+                + m.Groups[4].Value + ") AND (tsql_tm.ID_T_HOLZSORTE IS NULL OR tsql_tm.ID_T_HOLZSORTE = " + m.Groups[5].Value + "))", I);
             // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
             s = Regex.Replace(s, @",\s*\[?(\w+)\]?\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"
