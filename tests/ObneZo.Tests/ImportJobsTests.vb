@@ -105,7 +105,7 @@ Public Class ImportJobsTests
     End Sub
 
     ''' <summary>On the focused import node: the file's row is selected and read in with Einlesen.</summary>
-    Private Shared Sub ReadIn(f As Global.ObneZo.F_Main_Ribb, pFile As String)
+    Friend Shared Sub ReadIn(f As Global.ObneZo.F_Main_Ribb, pFile As String)
         Dim gv = M(f, "gvMain")
         Dim row As Integer = Listed(f, "ID").FindIndex(Function(x) Path.GetFileName(x) = Path.GetFileName(pFile))
         Assert.True(row >= 0, pFile & " is not listed: " & String.Join("|", Listed(f, "ID")))
