@@ -65,4 +65,62 @@ Public Class ImportJobs2Tests
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM CIM_KOPF").Rows(0)(0)))
     End Sub
 
+    ' A saw's FHP file: its version (saw data), one delivery (head: customer id, unit, run, date, lengths in cm; customer,
+    ' supplier, carrier, sums) with two stems (species, length, volume); the saw stems' unit and capture type, the lists'
+    ' harvest type and the import model's assortment row for the species.
+    Private Function FhpFile() As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, HOLZ, IMP_JALVEVIA_SAEGE) VALUES (N'fm', N'Festmeter', 1, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, UNZULASSIG, IMP_JALVEVIA_SAEGE) VALUES (N'W', N'Werk', N'EINZEL', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HABART (KURZ, LANG, IMP_JALVEVIA_WERKS) VALUES (N'W', N'Werksvermessung', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS_IMP_T_HOLZSORTE_SAEGE (ID_MODELS, HA) VALUES (1, N'FI')")
+        Dim file As String = Path.Combine(_dir, "PFAD_JALVEVIA", "F1.xml")
+        Dim stem = Function(n As String, v As String) "<ESTPRO><STK_ID>" & n & "</STK_ID><HA_ID>FI</HA_ID><LAENGE_GES>400</LAENGE_GES><FM_VOL_OR>" & v & "</FM_VOL_OR></ESTPRO>"
+        System.IO.File.WriteAllText(file, "<FHP><DN><VERSION_ID>FHPDATSAEGE 2.0</VERSION_ID></DN><DS><VPRO>" &
+            "<KA><KU_UID>ATU1</KU_UID><UA_ID>7</UA_ID><FUHR_ID>F-9</FUHR_ID><MESS_DAT>04.05.2026</MESS_DAT><EH_LAENGE>cm</EH_LAENGE></KA>" &
+            "<KKU><KU_NAME>Saege</KU_NAME></KKU><KLI><LI_NAME>Forst</LI_NAME></KLI><KFR><FR_NAME>Fuhr</FR_NAME></KFR>" &
+            "<SUPRO><SUM_STAEMME>2</SUM_STAEMME><SUM_VERR_VOL>1.5</SUM_VERR_VOL></SUPRO>" & stem("1", "0.9") & stem("2", "0.6") &
+            "</VPRO></DS></FHP>")
+        Return file
+    End Function
+
+    ''' <summary>On IMPORTFHP the file is read in with Einlesen; its import form lists the file's delivery, Import imports it.</summary>
+    Private Sub ImportFhp(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb))
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "IMPORTFHP")
+                   ImportJobsTests.ReadIn(f, pFile)
+                   Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_JALVEVIA)().Single()
+                   Dim gv = LogistikJobsTests.M(fi, "gvImpFile")
+                   Assert.Equal({"F-9", "2"}, {gv.GetRowCellValue(0, "ZIEL").ToString, gv.GetRowCellValue(0, "SUM_STAEMME").ToString})
+                   LogistikJobsTests.Click(fi, "bbiImport")
+                   pAfter(f)
+                   fi.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_Einlesen_ImportsTheDelivery_AndItsListIsListed()
+        Dim file As String = FhpFile()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        ImportFhp(file, Sub(f)
+                            Assert.Contains("In-GL-23", Messages())
+                            Assert.False(IO.File.Exists(file))
+                            ImportJobsTests.FocusNode(f, "HAB")
+                            Assert.Equal({"1"}, ImportJobsTests.Listed(f, "ID"))
+                        End Sub)
+        Assert.Equal("F-9", DorlaVex.C_Data.Table("SELECT NAME FROM HAB_KOPF").Rows(0)(0))
+        Dim h = DorlaVex.C_Data.Table("SELECT SUM(STK), SUM(KUBATUR), MIN(ID_T_HOLZART), MIN(LAENGE), MIN(ID_T_HABART) FROM HAB WHERE ID_HAB_KOPF = 1").Rows(0)
+        Assert.Equal({2D, 1.5D, 1D, 4D, 1D}, h.ItemArray.Select(Function(x) CDec(x)).ToArray)
+        Assert.Equal("Saege", DorlaVex.C_Data.Table("SELECT KU_NAME FROM JALVEVIA_KKU").Rows(0)(0))
+        Assert.Equal(2, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM JALVEVIA_ESTPRO_POS WHERE ID_HAB IS NOT NULL").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_WithoutAModel_IsRefused()
+        Dim file As String = FhpFile()
+        ImportFhp(file, Sub(f) Assert.Contains("Zuordnung modelle existiert nicht.", Messages()))
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB_KOPF").Rows(0)(0)))
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
 End Class
