@@ -654,7 +654,7 @@ ByRef pArrayListMengeEinh As ArrayList, insertInExistHAB_KOPF As Boolean) As Int
                                         If dsJalveviaXml.Tables("VDETAIL").Columns.Contains("EH_POS_VERR_MENGE") Then EH_POS_VERR_MENGE = dsJalveviaXml.Tables("VDETAIL").Rows(Y)("EH_POS_VERR_MENGE").ToString()
 
                                         Dim sortiment As String = ""
-                                        If dsJalveviaXml.Tables.Contains("VGES") AndAlso dsJalveviaXml.Tables("VGES").Columns.Contains("VGES") Then sortiment = dsJalveviaXml.Tables("VGES").Rows(VPRO_ID)("HOLZ_SORTIMENT").ToString()
+                                        If dsJalveviaXml.Tables.Contains("VGES") AndAlso dsJalveviaXml.Tables("VGES").Columns.Contains("HOLZ_SORTIMENT") Then sortiment = dsJalveviaXml.Tables("VGES").Rows(VPRO_ID)("HOLZ_SORTIMENT").ToString()
 
                                         Dim ID_T_Holzart As Integer, ID_T_Gkl As Integer, ID_T_Me As Integer
                                         Dim ID_T_Holzsorte As Integer = 0, intIdT_ErfassungsartImpJalveviaIND As Integer = 0

@@ -123,4 +123,35 @@ Public Class ImportJobs2Tests
         Assert.True(IO.File.Exists(file))
     End Sub
 
+    <Fact>
+    Public Sub IMPORTFHP_AnIndustrialFile_ImportsItsPositionWithItsAssortment()
+        ' An industrial file: one delivery (head, customer, carrier, totals with its assortment SH) with one position (species,
+        ' quantity in fm); the unit's capture type and factor, the model's assortment rows for the species (2) and for SH (1).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, UNZULASSIG) VALUES (N'W', N'Werk', N'SUMMEN', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, MWH, TRANSP, HOLZ, IMP_JALVEVIA_IND_ID_T_ERFASSUNGSART) VALUES (N'fm', N'Festmeter', 1, 0, 0, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_UFAKT (ID_T_ME, UFAKT, ORDNUNG) VALUES (1, 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HABART (KURZ, LANG, IMP_JALVEVIA_WERKS) VALUES (N'W', N'Werksvermessung', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS_IMP_T_HOLZSORTE_IND (ID_MODELS, HA, HS, ID_T_HOLZSORTE) VALUES (1, N'FI', N'', 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS_IMP_T_HOLZSORTE_IND (ID_MODELS, HA, HS, ID_T_HOLZSORTE) VALUES (1, N'FI', N'SH', 1)")
+        Dim file As String = Path.Combine(_dir, "PFAD_JALVEVIA", "I1.xml")
+        System.IO.File.WriteAllText(file, "<FHP><DN><VERSION_ID>FHPDATIND 1.0</VERSION_ID></DN><DS><VPRO>" &
+            "<KA><KU_UID>ATU2</KU_UID><UA_ID>3</UA_ID><FUHR_ID>I-4</FUHR_ID><MESS_DAT>05.05.2026</MESS_DAT></KA>" &
+            "<KKU><KU_NAME>Werk</KU_NAME></KKU><KFR><FR_NAME>Fuhr</FR_NAME></KFR><VGES><HOLZ_SORTIMENT>SH</HOLZ_SORTIMENT></VGES>" &
+            "<VDETAIL><POS_ID>1</POS_ID><HA_ID>FI</HA_ID><POS_VERR_MENGE>12.5</POS_VERR_MENGE><EH_POS_VERR_MENGE>fm</EH_POS_VERR_MENGE></VDETAIL>" &
+            "</VPRO></DS></FHP>")
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "IMPORTFHP")
+                   ImportJobsTests.ReadIn(f, file)
+                   Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_JALVEVIA)().Single()
+                   LogistikJobsTests.Click(fi, "bbiImport")
+                   Assert.Contains("In-GL-23", Messages())
+                   fi.Dispose()
+               End Sub)
+        Dim h = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_T_ME, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE FROM HAB WHERE ID_HAB_KOPF = 1").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "12.5", "1", "1", "1"}, {h(0).ToString, CDec(h(1)).ToString(Globalization.CultureInfo.InvariantCulture), h(2).ToString, h(3).ToString, h(4).ToString})
+        Assert.Equal("Werk", DorlaVex.C_Data.Table("SELECT KU_NAME FROM JALVEVIA_KKU_IND").Rows(0)(0))
+    End Sub
+
 End Class
