@@ -13,13 +13,41 @@ Public Class ImportJobs2Tests
         MyBase.New("import-jobs2-")
     End Sub
 
-    ''' <summary>In the main window: pStep; what it throws fails the test.</summary>
-    Private Sub InMain(ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb))
+    ''' <summary>
+    ''' In the main window: pStep; what it throws fails the test. pUser, if given, gets each dialog shown meanwhile (a timer,
+    ''' as the user answers it); what it throws fails the test too.
+    ''' </summary>
+    Private Sub InMain(ByVal pStep As Action(Of Global.ObneZo.F_Main_Ribb), Optional ByVal pUser As Action(Of Form) = Nothing)
+        Dim failed As Exception = Nothing
+        Dim user As New Timer With {.Interval = 300}
+        Dim busy As Boolean = False
+        AddHandler user.Tick, Sub()
+                                  If busy Then Exit Sub
+                                  busy = True
+                                  Try
+                                      For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                          pUser(d)
+                                      Next
+                                  Catch ex As Exception
+                                      If failed Is Nothing Then failed = ex
+                                  End Try
+                                  busy = False
+                              End Sub
         Dim failures = InMainWindow(Function(f)
+                                        If pUser IsNot Nothing Then user.Start()
                                         pStep(f)
+                                        user.Stop()
                                         Return New List(Of String)
                                     End Function)
+        user.Dispose()
+        If failed IsNot Nothing Then failures.Add(failed.ToString)
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+    End Sub
+
+    ''' <summary>Clicks pItem of the dialog d once the timer's tick is over (what it opens is modal).</summary>
+    Private Shared Sub Later(ByVal d As Form, ByVal pItem As String)
+        Dim item = CType(LogistikJobsTests.M(d, pItem), DevExpress.XtraBars.BarItem)
+        d.BeginInvoke(New Action(Sub() item.PerformClick()))
     End Sub
 
     ' A waybill: its original file and sender, its dispatch and receiving stations and its waggon (pWaggonTag: the waggon's
@@ -68,14 +96,14 @@ Public Class ImportJobs2Tests
     ' A saw's FHP file: its version (saw data), one delivery (head: customer id, unit, run, date, lengths in cm; customer,
     ' supplier, carrier, sums) with two stems (species, length, volume); the saw stems' unit and capture type, the lists'
     ' harvest type and the import model's assortment row for the species.
-    Private Function FhpFile() As String
+    Private Function FhpFile(Optional ByVal pSpecies As String = "FI") As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, HOLZ, IMP_JALVEVIA_SAEGE) VALUES (N'fm', N'Festmeter', 1, 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, UNZULASSIG, IMP_JALVEVIA_SAEGE) VALUES (N'W', N'Werk', N'EINZEL', 0, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HABART (KURZ, LANG, IMP_JALVEVIA_WERKS) VALUES (N'W', N'Werksvermessung', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS_IMP_T_HOLZSORTE_SAEGE (ID_MODELS, HA) VALUES (1, N'FI')")
         Dim file As String = Path.Combine(_dir, "PFAD_JALVEVIA", "F1.xml")
-        Dim stem = Function(n As String, v As String) "<ESTPRO><STK_ID>" & n & "</STK_ID><HA_ID>FI</HA_ID><LAENGE_GES>400</LAENGE_GES><FM_VOL_OR>" & v & "</FM_VOL_OR></ESTPRO>"
+        Dim stem = Function(n As String, v As String) "<ESTPRO><STK_ID>" & n & "</STK_ID><HA_ID>" & pSpecies & "</HA_ID><LAENGE_GES>400</LAENGE_GES><FM_VOL_OR>" & v & "</FM_VOL_OR></ESTPRO>"
         System.IO.File.WriteAllText(file, "<FHP><DN><VERSION_ID>FHPDATSAEGE 2.0</VERSION_ID></DN><DS><VPRO>" &
             "<KA><KU_UID>ATU1</KU_UID><UA_ID>7</UA_ID><FUHR_ID>F-9</FUHR_ID><MESS_DAT>04.05.2026</MESS_DAT><EH_LAENGE>cm</EH_LAENGE></KA>" &
             "<KKU><KU_NAME>Saege</KU_NAME></KKU><KLI><LI_NAME>Forst</LI_NAME></KLI><KFR><FR_NAME>Fuhr</FR_NAME></KFR>" &
@@ -85,7 +113,7 @@ Public Class ImportJobs2Tests
     End Function
 
     ''' <summary>On IMPORTFHP the file is read in with Einlesen; its import form lists the file's delivery, Import imports it.</summary>
-    Private Sub ImportFhp(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb))
+    Private Sub ImportFhp(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb), Optional pUser As Action(Of Form) = Nothing)
         InMain(Sub(f)
                    ImportJobsTests.FocusNode(f, "IMPORTFHP")
                    ImportJobsTests.ReadIn(f, pFile)
@@ -95,7 +123,7 @@ Public Class ImportJobs2Tests
                    LogistikJobsTests.Click(fi, "bbiImport")
                    pAfter(f)
                    fi.Dispose()
-               End Sub)
+               End Sub, pUser)
     End Sub
 
     <Fact>
@@ -121,6 +149,92 @@ Public Class ImportJobs2Tests
         ImportFhp(file, Sub(f) Assert.Contains("Zuordnung modelle existiert nicht.", Messages()))
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB_KOPF").Rows(0)(0)))
         Assert.True(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_AnUnknownSpecies_IsAssignedInTheModelsForm_ThenTheImportGoesOn()
+        Dim file As String = FhpFile("KI")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        Dim stage As String = "", shown As String = "", refused As String = "", listed As String = ""
+        ImportFhp(file, Sub(f)
+                            Assert.Contains("FE-IE-02", shown)
+                            Assert.Equal("saved", stage)
+                            Assert.Contains("FE-GL-10", refused)
+                            Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_JALVEVIA)().Single()
+                            LogistikJobsTests.Click(fi, "bbiImport") ' again, with the species assigned
+                            Assert.Contains("In-GL-23", Messages())
+                        End Sub,
+                  Sub(d)
+                      If TypeOf d Is Global.ObneZo.F_Imp_Zuord_JALVEVIA AndAlso stage = "" Then
+                          listed = LogistikJobsTests.M(d, "gvHA").GetRowCellValue(0, "HA").ToString
+                          shown = Messages()
+                          stage = "refused" : Later(d, "bbiModelle") ' the code without its species
+                      ElseIf TypeOf d Is Global.ObneZo.F_Imp_Zuord_JALVEVIA AndAlso stage = "refused" Then
+                          refused = Messages()
+                          LogistikJobsTests.M(d, "gvHA").SetRowCellValue(0, "ID_T_HOLZART", 1)
+                          stage = "model" : Later(d, "bbiModelle")
+                      ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
+                          stage = "save" : Later(d, "bbiSpeichern")
+                      ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "save" Then
+                          stage = "saved" : d.Close()
+                      ElseIf TypeOf d Is Global.ObneZo.F_Imp_Zuord_JALVEVIA AndAlso stage = "saved" Then
+                          d.Close()
+                      End If
+                  End Sub)
+        Assert.Equal("KI", listed)
+        Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_T_HOLZART FROM MODELS_IMP_T_HOZART WHERE HA = N'KI'").Rows(0)(0).ToString)
+        Assert.Equal({2L, 1L}, DorlaVex.C_Data.Table("SELECT SUM(STK), MIN(ID_T_HOLZART) FROM HAB WHERE ID_HAB_KOPF = 1").Rows(0).ItemArray.Select(Function(x) CLng(x)).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_ACaptureTypeNotSet_IsSetInTheSettingsForm_ThenTheImportGoesOn()
+        Dim file As String = FhpFile()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE T_ERFASSUNGSART SET IMP_JALVEVIA_SAEGE = 0")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        Dim stage As String = "", shown As String = "", refused As String = ""
+        ImportFhp(file, Sub(f)
+                            Assert.Contains("Bitte setzen Einstellungen.", shown)
+                            Assert.Equal("saved", stage)
+                            Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_JALVEVIA)().Single()
+                            LogistikJobsTests.Click(fi, "bbiImport")
+                            Assert.Contains("In-GL-23", Messages())
+                        End Sub,
+                  Sub(d)
+                      If TypeOf d IsNot Global.ObneZo.F_Import_Tbl_JALVEVIA Then Exit Sub
+                      Dim capture = CType(LogistikJobsTests.M(d, "uchErfassungsart"), ObraBex.ucHelp)
+                      If stage = "" Then
+                          shown = Messages()
+                          stage = "refused" : Later(d, "bbiSpeichern") ' opened in its edit mode, the capture type empty
+                      ElseIf stage = "refused" Then
+                          refused = Messages()
+                          capture.ValueID = "1" : capture.Value = "W" : capture.ValueLong = "Werk"
+                          stage = "save" : Later(d, "bbiSpeichern")
+                      ElseIf stage = "save" Then
+                          stage = "saved" : d.Close()
+                      End If
+                  End Sub)
+        Assert.Contains("FE-GL-49", refused) ' a mandatory field left empty
+        Assert.True(CBool(DorlaVex.C_Data.Table("SELECT IMP_JALVEVIA_SAEGE FROM T_ERFASSUNGSART WHERE ID = 1").Rows(0)(0)))
+        Assert.Equal(2, CInt(DorlaVex.C_Data.Table("SELECT SUM(STK) FROM HAB WHERE ID_HAB_KOPF = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_AListOfThatNameExists_IsReplacedOnYes()
+        Dim file As String = FhpFile()
+        Dim text As String = System.IO.File.ReadAllText(file)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()))
+        System.IO.File.WriteAllText(file, text) ' the same delivery once more
+        ImportFhp(file, Sub(f)
+                            Dim shown = Messages()
+                            Assert.Contains("Liste F-9 existiert bereits", shown)
+                            Assert.Contains("In-GL-23", shown)
+                        End Sub,
+                  Sub(d)
+                      If TypeOf d Is Global.ObneZo.F_DeleteExtended Then CType(LogistikJobsTests.M(d, "sbYes"), Button).PerformClick() ' the old list deleted
+                  End Sub)
+        Assert.Equal("2:F-9", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString)))
+        Assert.Equal("2:2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB_KOPF, STK FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & CInt(r(1)).ToString))) ' the old list's stems deleted with it
     End Sub
 
     <Fact>
