@@ -113,14 +113,19 @@ Public Class ImportJobs2Tests
     End Function
 
     ''' <summary>On IMPORTFHP the file is read in with Einlesen; its import form lists the file's delivery, Import imports it.</summary>
-    Private Sub ImportFhp(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb), Optional pUser As Action(Of Form) = Nothing)
+    Private Sub ImportFhp(pFile As String, pAfter As Action(Of Global.ObneZo.F_Main_Ribb), Optional pUser As Action(Of Form) = Nothing, Optional pAnswer As String = Nothing)
         InMain(Sub(f)
                    ImportJobsTests.FocusNode(f, "IMPORTFHP")
                    ImportJobsTests.ReadIn(f, pFile)
                    Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_JALVEVIA)().Single()
                    Dim gv = LogistikJobsTests.M(fi, "gvImpFile")
                    Assert.Equal({"F-9", "2"}, {gv.GetRowCellValue(0, "ZIEL").ToString, gv.GetRowCellValue(0, "SUM_STAEMME").ToString})
-                   LogistikJobsTests.Click(fi, "bbiImport")
+                   Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", pAnswer) ' the user's answer to Import's questions
+                   Try
+                       LogistikJobsTests.Click(fi, "bbiImport")
+                   Finally
+                       Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+                   End Try
                    pAfter(f)
                    fi.Dispose()
                End Sub, pUser)
@@ -235,6 +240,20 @@ Public Class ImportJobs2Tests
                   End Sub)
         Assert.Equal("2:F-9", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString)))
         Assert.Equal("2:2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB_KOPF, STK FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & CInt(r(1)).ToString))) ' the old list's stems deleted with it
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTFHP_AListOfThatNameExists_IsAddedToOnNo_AndSkippedOnCancel()
+        Dim file As String = FhpFile()
+        Dim text As String = System.IO.File.ReadAllText(file)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()))
+        System.IO.File.WriteAllText(file, text)
+        ImportFhp(file, Sub(f) Assert.DoesNotContain("In-GL-23", Messages()), pAnswer:="Cancel")
+        Assert.True(IO.File.Exists(file))
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()), pAnswer:="No") ' added to the list that is there
+        Assert.Equal("1:F-9", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString)))
+        Assert.Equal("1:2|1:2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB_KOPF, STK FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & CInt(r(1)).ToString)))
     End Sub
 
     <Fact>

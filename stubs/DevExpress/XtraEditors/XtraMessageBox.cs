@@ -7,7 +7,7 @@ namespace DevExpress.XtraEditors
 {
     /// <summary>A plain message box. For runs without a user (tests, scripted runs): when the environment variable
     /// OBNEZO_MESSAGEBOX_LOG names a file, no box is shown; the caption and text are appended to that file and the
-    /// default button is the answer.</summary>
+    /// default button is the answer, or the button that OBNEZO_MESSAGEBOX_ANSWER names (Yes, No, Cancel, ...) where the box has it.</summary>
     public static class XtraMessageBox
     {
         public static bool AllowHtmlText { get; set; }
@@ -60,6 +60,8 @@ namespace DevExpress.XtraEditors
                 case MessageBoxButtons.AbortRetryIgnore: answers = new[] { DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore }; break;
                 default: answers = new[] { DialogResult.OK }; break;
             }
+            foreach (DialogResult a in answers)
+                if (a.ToString() == Environment.GetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER")) return a;
             int i = defaultButton == MessageBoxDefaultButton.Button3 ? 2 : defaultButton == MessageBoxDefaultButton.Button2 ? 1 : 0;
             return answers[Math.Min(i, answers.Length - 1)];
         }
