@@ -257,6 +257,19 @@ Public Class ImportJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub IMPORTFHP_ALockedListOfThatName_IsRefused()
+        Dim file As String = FhpFile()
+        Dim text As String = System.IO.File.ReadAllText(file)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()))
+        DorlaVex.C_Data.ExecuteSQL("UPDATE HAB_KOPF_DEF SET DATUM_GESPERRT = GETDATE() WHERE ID_HAB_KOPF = 1")
+        System.IO.File.WriteAllText(file, text)
+        ImportFhp(file, Sub(f) Assert.Equal("Liste F-9 existiert bereits In der Datenbank.", Messages().Split({vbLf}, StringSplitOptions.None).Last().TrimEnd("$"c)))
+        Assert.True(IO.File.Exists(file))
+        Assert.Equal("1:2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB_KOPF, STK FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & CInt(r(1)).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub IMPORTFHP_AnIndustrialFile_ImportsItsPositionWithItsAssortment()
         ' An industrial file: one delivery (head, customer, carrier, totals with its assortment SH) with one position (species,
         ' quantity in fm); the unit's capture type and factor, the model's assortment rows for the species (2) and for SH (1).
