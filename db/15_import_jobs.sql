@@ -169,3 +169,40 @@ ALTER TABLE T_ERFASSUNGSART ADD IMP_JALVEVIA_SAEGE BIT NULL
 GO
 ALTER TABLE T_HABART ADD IMP_JALVEVIA_WERKS BIT NULL
 GO
+
+-- A waybill's route (021 C_CIM_FB_Imp.Import_CIM_EVU, when cust_wfp_CIM_AUS_FB asks for the legs with UPD_EVU): the other
+-- carriers' sections from and to a station or border point (station number or border code and its railway administration),
+-- the freight agreements' tariffs and routes with their entry and exit stations, the takeover place and time; the railway
+-- administrations by number and nation; the distances between two stations' zones or between two stations.
+CREATE TABLE FB_andere_befoerderer (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, andere_befoerderer_Id INT NULL)
+GO
+CREATE TABLE FB_strecke_von (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_von_Id INT NULL, andere_befoerderer_Id INT NULL)
+GO
+CREATE TABLE FB_strecke_bis (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_bis_Id INT NULL, andere_befoerderer_Id INT NULL)
+GO
+CREATE TABLE FB_str_v_bahnhof (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_von_Id INT NULL, str_v_bhfnr NVARCHAR(50) NULL, str_v_vw NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_str_v_grenzpunkt (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_von_Id INT NULL, str_v_code NVARCHAR(50) NULL, str_v_vw NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_str_b_bahnhof (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_bis_Id INT NULL, str_b_bhfnr NVARCHAR(50) NULL, str_b_vw NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_str_b_grenzpunkt (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_bis_Id INT NULL, str_b_code NVARCHAR(50) NULL, str_b_vw NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_fba (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, fba_Id INT NULL)
+GO
+CREATE TABLE FB_fba_tarif (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, fba_Id INT NULL, tarif_nr NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_strecke (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, fba_Id INT NULL, strecke_Id INT NULL, eintrittsgrenzcode NVARCHAR(50) NULL, austrittsgrenzcode NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_eintrittsbahnhof (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_Id INT NULL, bhfnr NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_austrittsbahnhof (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, strecke_Id INT NULL, bhfnr NVARCHAR(50) NULL)
+GO
+CREATE TABLE FB_uebernahmestelle (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_FB_frachtbriefe INT NULL, uebernahmezeitpunkt NVARCHAR(50) NULL)
+GO
+CREATE TABLE T_BAHN_VERWALTUNGEN (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, NUMMER NVARCHAR(50) NULL, KURZ NVARCHAR(50) NULL, LANG NVARCHAR(255) NULL, ID_T_NATIONEN INT NULL)
+GO
+CREATE TABLE TSP_BAHN_ZONE (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ZONE_FROM NVARCHAR(50) NULL, ZONE_TO NVARCHAR(50) NULL, KM DECIMAL(18,4) NULL)
+GO
+CREATE TABLE TSP_BAHN_DIUM (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_T_BAHN_STATION_FROM INT NULL, ID_T_BAHN_STATION_TO INT NULL, KM DECIMAL(18,4) NULL)
+GO

@@ -94,6 +94,7 @@ namespace Microsoft.Data.SqlClient
                     ? ", " + m.Groups[2].Value + " AS " + m.Groups[1].Value : m.Value, I | RegexOptions.Singleline);
             // SELECT ..., alias = STUFF(...): the same way of naming a column, for a STUFF( ... ) call (its parentheses matched).
             s = StuffAlias(s);
+            s = OuterApply(s);
             // BACKUP DATABASE [db] TO DISK = 'file': a copy of the database file (a path's backslashes as this system's separators);
             // sp_updatestats (its return code selected): the statistics SQLite's planner keeps, rebuilt, and 0.
             var backup = Regex.Match(s, "^\\s*BACKUP\\s+DATABASE\\s+(\\[[^\\]]*\\]|\\w+)\\s+TO\\s+DISK\\s*=\\s*\u0001(\\d+)\u0002\\s*;?\\s*$", I);
@@ -108,8 +109,9 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
             s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
-            // INSERT ... VALUES (...) INSERT INTO ...: two statements on one line (a drawn map object's position and its link row).
-            s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b)", "$1; $2", I);
+            // INSERT ... VALUES (...) INSERT INTO ... (or SELECT ...): two statements on one line (a drawn map object's position and
+            // its link row; a waybill's leg and its new ID).
+            s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b|SELECT\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which
@@ -580,6 +582,32 @@ namespace Microsoft.Data.SqlClient
                 string repl = ", " + call + " AS " + m.Groups[1].Value;
                 s = s.Substring(0, m.Index) + repl + s.Substring(i + 1);
                 from = m.Index + repl.Length;
+            }
+            return s;
+        }
+
+        /// <summary>... OUTER APPLY (SELECT [TOP n] list FROM rest) a ...: SQLite has no APPLY; the apply leaves the FROM, and each a.c
+        /// of the statement becomes the correlated subquery (SELECT [TOP n] e FROM rest), e the list's item named c (c itself for *).</summary>
+        private static string OuterApply(string s)
+        {
+            var re = new Regex(@"\s+OUTER\s+APPLY\s*\(", I);
+            Match m;
+            while ((m = re.Match(s)).Success)
+            {
+                int depth = 1, end = m.Index + m.Length;
+                while (depth > 0 && end < s.Length) { if (s[end] == '(') depth++; else if (s[end] == ')') depth--; end++; }
+                string body = s.Substring(m.Index + m.Length, end - 1 - m.Index - m.Length);
+                var alias = Regex.Match(s.Substring(end), @"^\s*(?:AS\s+)?(\w+)", I);
+                var q = Regex.Match(body, @"^\s*SELECT\s+(TOP\s+\d+\s+)?(.*?)\s+FROM\s+(.*)$", I | RegexOptions.Singleline);
+                string a = alias.Groups[1].Value;
+                s = s.Substring(0, m.Index) + s.Substring(end + alias.Length);
+                s = Regex.Replace(s, @"\b" + a + @"\s*\.\s*(\w+)\b", c =>
+                {
+                    string col = c.Groups[1].Value, item = q.Groups[2].Value.Trim() == "*" ? col
+                        : Regex.Split(q.Groups[2].Value, @",(?![^()]*\))").Select(x => Regex.Match(x, @"^\s*(.*?)\s+AS\s+" + col + @"\s*$", I | RegexOptions.Singleline))
+                            .First(x => x.Success).Groups[1].Value;
+                    return "(SELECT " + q.Groups[1].Value + item + " FROM " + q.Groups[3].Value + ")";
+                }, I);
             }
             return s;
         }

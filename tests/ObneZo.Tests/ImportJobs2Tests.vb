@@ -51,13 +51,13 @@ Public Class ImportJobs2Tests
     End Sub
 
     ' A waybill: its original file and sender, its dispatch and receiving stations and its waggon (pWaggonTag: the waggon's
-    ' number tag); the file's name ends in the waybill's message (status 20).
-    Private Function CimFile(ByVal pWaggonTag As String) As String
+    ' number tag) and pRoute, its route's elements; the file's name ends in the waybill's message (status 20).
+    Private Function CimFile(ByVal pWaggonTag As String, Optional ByVal pRoute As String = "") As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_CIM_STATUS (NUMMER, KURZ, LANG) VALUES (N'20', N'ANG', N'angenommen')")
         Dim file As String = Path.Combine(_dir, "PFAD_CIM_IMP", "FB4711_20.xml")
         System.IO.File.WriteAllText(file, "<frachtbriefe><original_filename>FB-4711</original_filename><absender>Bahn</absender>" &
             "<versandbhf><bhfname>Passau</bhfname></versandbhf><empfangsbhf><bhfname>Linz</bhfname></empfangsbhf>" &
-            "<wagen><" & pWaggonTag & ">31 80 4721 001-2</" & pWaggonTag & "></wagen></frachtbriefe>")
+            "<wagen><" & pWaggonTag & ">31 80 4721 001-2</" & pWaggonTag & "></wagen>" & pRoute & "</frachtbriefe>")
         Return file
     End Function
 
@@ -78,6 +78,26 @@ Public Class ImportJobs2Tests
                                        "INNER JOIN FB_versandbhf V ON V.ID_FB_frachtbriefe = FB.ID INNER JOIN FB_empfangsbhf E ON E.ID_FB_frachtbriefe = FB.ID").Rows(0)
         Assert.Equal({"Bahn", "FB4711_20.xml", "20", "Passau", "Linz"}, fb.ItemArray.Select(Function(x) x.ToString).ToArray)
         Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM CIM_STATUS WHERE ID_FB_FRACHTBRIEFE = 1").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTCIM_TheCustomerAsksForTheLegs_TheWaybillsRouteGivesThem()
+        ' The customer's hook asks for the legs (its procedure changed in the database); two stations of one nation and
+        ' administration, 120 km apart by their zones; no contract for the route's tariff.
+        DorlaVex.C_Data.ExecuteSQL("UPDATE __procs SET body = REPLACE(body, '0 AS UPD_EVU', '1 AS UPD_EVU') WHERE name = 'cust_wfp_CIM_AUS_FB'")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_BAHN_STATION (NUMMER, KURZ, ZONE_NR, ID_T_NATIONEN) VALUES (N'8000001', N'Passau', N'1', 1), (N'8000002', N'Linz', N'3', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_BAHN_VERWALTUNGEN (NUMMER, KURZ, ID_T_NATIONEN) VALUES (N'80', N'DB', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_BAHN_ZONE (ZONE_FROM, ZONE_TO, KM) VALUES (N'1', N'3', 120)")
+        Dim file As String = CimFile("wagennr", "<andere_befoerderer><strecke_von><str_v_bahnhof><str_v_bhfnr>8000001</str_v_bhfnr><str_v_vw>80</str_v_vw></str_v_bahnhof></strecke_von>" &
+                                                "<strecke_bis><str_b_bahnhof><str_b_bhfnr>8000002</str_b_bhfnr><str_b_vw>80</str_b_vw></str_b_bahnhof></strecke_bis></andere_befoerderer>")
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "IMPORTCIM")
+                   ImportJobsTests.ReadIn(f, file)
+                   Assert.Equal("", Messages())
+               End Sub)
+        Dim evu = DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF, ID_VERTRAG_KOPF, KM_SUM, PREIS_SUM FROM CIM_EVU").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "", "120", ""}, evu.ItemArray.Select(Function(x) If(IsDBNull(x), "", CDec(x).ToString("0.##"))).ToArray)
+        Assert.Equal("1:0|2:120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_BAHN_STATION, KM FROM CIM_EVU_DETAIL ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & CDec(r(1)).ToString("0.##"))))
     End Sub
 
     <Fact>
