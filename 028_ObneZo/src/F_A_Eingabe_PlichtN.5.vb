@@ -139,9 +139,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             For ii As Integer = 0 To cC_RechEingabe_Main.Count - 1
                 ' Each entry holds the display text at index 0 and the field tag at index 1. The
                 ' tag is what identifies the field, so it is stored on the node.
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_RechEingabe_Main.Item(ii).Item(0)}, nodeRoot)
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_RechEingabe_Main.Item(ii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = cC_RechEingabe_Main.Item(ii).Item(1)
+                nodeKinder.Tag = cC_RechEingabe_Main.Item(ii)(1)
             Next
 
             '' --------------------------------------------------
@@ -152,9 +152,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.HasChildren = True
             nodeRoot.Tag = "xtpWaren"
             For iii As Integer = 0 To cC_VERM_RechWaren.Count - 1
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_VERM_RechWaren.Item(iii).Item(0)}, nodeRoot)
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_VERM_RechWaren.Item(iii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = cC_VERM_RechWaren.Item(iii).Item(1)
+                nodeKinder.Tag = cC_VERM_RechWaren.Item(iii)(1)
             Next
 
             '' ----------------------------------------------------
@@ -164,9 +164,9 @@ Partial Public Class F_A_Eingabe_PlichtN
                 nodeRoot.HasChildren = True
                 nodeRoot.Tag = "xtpKopfStornoBeleg"
                 For ii As Integer = 0 To cC_RechEingabe_Main_Storno.Count - 1
-                    Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_RechEingabe_Main_Storno.Item(ii).Item(0)}, nodeRoot)
+                    Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {cC_RechEingabe_Main_Storno.Item(ii)(0)}, nodeRoot)
                     nodeKinder.HasChildren = False
-                    nodeKinder.Tag = cC_RechEingabe_Main_Storno.Item(ii).Item(1)
+                    nodeKinder.Tag = cC_RechEingabe_Main_Storno.Item(ii)(1)
                 Next
             End If
         Next
@@ -215,9 +215,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.Tag = "xtpKOPF"
 
             For j As Integer = 0 To cC_Eingabe_OBRINO_Kopf.Count - 1
-                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kopf.Item(j).Item(0)}, nodeRoot)
+                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kopf.Item(j)(0)}, nodeRoot)
                 nodeKind.HasChildren = False
-                nodeKind.Tag = cC_Eingabe_OBRINO_Kopf.Item(j).Item(1)
+                nodeKind.Tag = cC_Eingabe_OBRINO_Kopf.Item(j)(1)
             Next
 
             '' Plan
@@ -230,33 +230,33 @@ Partial Public Class F_A_Eingabe_PlichtN
             Select Case lstSections(i).Tag
                 Case "OBRINO_HOLZEINSCHLAG"
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Holzeinschlag.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Holzeinschlag.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Holzeinschlag.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Holzeinschlag.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Holzeinschlag.Item(j)(1)
                     Next
                 Case "OBRINO_PFLEGE"
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Pflege.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflege.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflege.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflege.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflege.Item(j)(1)
                     Next
                 Case "OBRINO_PFLANZUNG"
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Pflanzung.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflanzung.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflanzung.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflanzung.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflanzung.Item(j)(1)
                     Next
                 Case "OBRINO_KAEFER"
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Kaefer.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kaefer.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kaefer.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Kaefer.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Kaefer.Item(j)(1)
                     Next
                 Case "OBRINO_SONSTIGES"
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Sonstiges.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Sonstiges.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Sonstiges.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Sonstiges.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Sonstiges.Item(j)(1)
                     Next
             End Select
 
@@ -266,9 +266,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.Tag = "xtpAA_KOPF"
 
             For j As Integer = 0 To cC_Eingabe_OBRINO_AA_Kopf.Count - 1
-                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_AA_Kopf.Item(j).Item(0)}, nodeRoot)
+                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_AA_Kopf.Item(j)(0)}, nodeRoot)
                 nodeKind.HasChildren = False
-                nodeKind.Tag = cC_Eingabe_OBRINO_AA_Kopf.Item(j).Item(1)
+                nodeKind.Tag = cC_Eingabe_OBRINO_AA_Kopf.Item(j)(1)
             Next
 
             nodeRoot = tlEingabe.AppendNode(New Object() {ColString.Item("3738") & "/" & ColString.Item("3757")}, nodeSection)
@@ -276,9 +276,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.Tag = "xtpAA_UMSETZUNG"
 
             For j As Integer = 0 To cC_Eingabe_OBRINO_AA_Umsetzung.Count - 1
-                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_AA_Umsetzung.Item(j).Item(0)}, nodeRoot)
+                Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_AA_Umsetzung.Item(j)(0)}, nodeRoot)
                 nodeKind.HasChildren = False
-                nodeKind.Tag = cC_Eingabe_OBRINO_AA_Umsetzung.Item(j).Item(1)
+                nodeKind.Tag = cC_Eingabe_OBRINO_AA_Umsetzung.Item(j)(1)
             Next
 
             '' Vollzug Node anlegen
@@ -294,37 +294,37 @@ Partial Public Class F_A_Eingabe_PlichtN
                 Case "OBRINO_HOLZEINSCHLAG"
                     cC_Eingabe_OBRINO_Holzeinschlag = C_OBRINO.Eingabe_Feld("HOLZEINSCHLAG_VV")
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Holzeinschlag.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Holzeinschlag.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Holzeinschlag.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Holzeinschlag.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Holzeinschlag.Item(j)(1)
                     Next
                 Case "OBRINO_PFLEGE"
                     cC_Eingabe_OBRINO_Pflege = C_OBRINO.Eingabe_Feld("PFLEGE_VV")
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Pflege.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflege.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflege.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflege.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflege.Item(j)(1)
                     Next
                 Case "OBRINO_PFLANZUNG"
                     cC_Eingabe_OBRINO_Pflanzung = C_OBRINO.Eingabe_Feld("PFLANZUNG_VV")
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Pflanzung.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflanzung.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Pflanzung.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflanzung.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Pflanzung.Item(j)(1)
                     Next
                 Case "OBRINO_KAEFER"
                     cC_Eingabe_OBRINO_Kaefer = C_OBRINO.Eingabe_Feld("KAEFER_VV")
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Kaefer.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kaefer.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Kaefer.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Kaefer.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Kaefer.Item(j)(1)
                     Next
                 Case "OBRINO_SONSTIGES"
                     cC_Eingabe_OBRINO_Sonstiges = C_OBRINO.Eingabe_Feld("SONSTIGES_VV")
                     For j As Integer = 0 To cC_Eingabe_OBRINO_Sonstiges.Count - 1
-                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Sonstiges.Item(j).Item(0)}, nodeRoot)
+                        Dim nodeKind As TreeListNode = tlEingabe.AppendNode(New Object() {cC_Eingabe_OBRINO_Sonstiges.Item(j)(0)}, nodeRoot)
                         nodeKind.HasChildren = False
-                        nodeKind.Tag = cC_Eingabe_OBRINO_Sonstiges.Item(j).Item(1)
+                        nodeKind.Tag = cC_Eingabe_OBRINO_Sonstiges.Item(j)(1)
                     Next
             End Select
 
@@ -368,9 +368,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.HasChildren = True
             nodeRoot.Tag = "xtpKopfdaten"
             For ii As Integer = 0 To c_ANGEBOT_Eingabe_Main.Count - 1
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_ANGEBOT_Eingabe_Main.Item(ii).Item(0)}, nodeRoot)
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_ANGEBOT_Eingabe_Main.Item(ii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_ANGEBOT_Eingabe_Main.Item(ii).Item(1)
+                nodeKinder.Tag = c_ANGEBOT_Eingabe_Main.Item(ii)(1)
             Next
 
             '' --------------------------------------------------
@@ -381,9 +381,9 @@ Partial Public Class F_A_Eingabe_PlichtN
             nodeRoot.HasChildren = True
             nodeRoot.Tag = "xtpWaren"
             For iii As Integer = 0 To c_ANGEBOT_Eingabe_Waren.Count - 1
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_ANGEBOT_Eingabe_Waren.Item(iii).Item(0)}, nodeRoot)
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_ANGEBOT_Eingabe_Waren.Item(iii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_ANGEBOT_Eingabe_Waren.Item(iii).Item(1)
+                nodeKinder.Tag = c_ANGEBOT_Eingabe_Waren.Item(iii)(1)
             Next
         Next
 
@@ -417,9 +417,9 @@ Partial Public Class F_A_Eingabe_PlichtN
         nodeRoot.HasChildren = True
         nodeRoot.Tag = "xtpKopfdaten"
         For ii As Integer = 0 To c_BM_Eingabe_Main.Count - 1
-            Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BM_Eingabe_Main.Item(ii).Item(0)}, nodeRoot)
+            Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BM_Eingabe_Main.Item(ii)(0)}, nodeRoot)
             nodeKinder.HasChildren = False
-            nodeKinder.Tag = c_BM_Eingabe_Main.Item(ii).Item(1)
+            nodeKinder.Tag = c_BM_Eingabe_Main.Item(ii)(1)
         Next
 
     End Sub
@@ -458,14 +458,14 @@ Partial Public Class F_A_Eingabe_PlichtN
         For ii As Integer = 0 To c_Belege_Eingabe_Main.Count - 1
             ' Only "KOPF" and "KLR" are placed. Entries with any other section value are left out
             ' of the tree.
-            If c_Belege_Eingabe_Main.Item(ii).Item(2) = "KOPF" Then
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_Belege_Eingabe_Main.Item(ii).Item(0)}, nodeRoot)
+            If c_Belege_Eingabe_Main.Item(ii)(2) = "KOPF" Then
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_Belege_Eingabe_Main.Item(ii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_Belege_Eingabe_Main.Item(ii).Item(1)
-            ElseIf c_Belege_Eingabe_Main.Item(ii).Item(2) = "KLR" Then
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_Belege_Eingabe_Main.Item(ii).Item(0)}, nodeRoot_KLR)
+                nodeKinder.Tag = c_Belege_Eingabe_Main.Item(ii)(1)
+            ElseIf c_Belege_Eingabe_Main.Item(ii)(2) = "KLR" Then
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_Belege_Eingabe_Main.Item(ii)(0)}, nodeRoot_KLR)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_Belege_Eingabe_Main.Item(ii).Item(1)
+                nodeKinder.Tag = c_Belege_Eingabe_Main.Item(ii)(1)
             End If
         Next
 
@@ -505,14 +505,14 @@ Partial Public Class F_A_Eingabe_PlichtN
 
         For ii As Integer = 0 To c_BririvoLieferschein_Eingabe_Main.Count - 1
             ' Only "KOPF" and "DETAIL" are placed. Other section values are dropped.
-            If c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(2) = "KOPF" Then
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(0)}, nodeRoot)
+            If c_BririvoLieferschein_Eingabe_Main.Item(ii)(2) = "KOPF" Then
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BririvoLieferschein_Eingabe_Main.Item(ii)(0)}, nodeRoot)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(1)
-            ElseIf c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(2) = "DETAIL" Then
-                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(0)}, nodeRoot_Detail)
+                nodeKinder.Tag = c_BririvoLieferschein_Eingabe_Main.Item(ii)(1)
+            ElseIf c_BririvoLieferschein_Eingabe_Main.Item(ii)(2) = "DETAIL" Then
+                Dim nodeKinder As TreeListNode = tlEingabe.AppendNode(New Object() {c_BririvoLieferschein_Eingabe_Main.Item(ii)(0)}, nodeRoot_Detail)
                 nodeKinder.HasChildren = False
-                nodeKinder.Tag = c_BririvoLieferschein_Eingabe_Main.Item(ii).Item(1)
+                nodeKinder.Tag = c_BririvoLieferschein_Eingabe_Main.Item(ii)(1)
             End If
         Next
     End Sub

@@ -298,10 +298,12 @@ namespace DevExpress.XtraTreeList
             NodeCellStyle(this, e);
             return e.Appearance;
         }
-        /// <summary>The editor for a cell: the column's, or what CustomNodeCellEdit chooses.</summary>
+        DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit boolEdit;
+        /// <summary>The editor for a cell: the column's (a check edit for a Boolean column without one), or what CustomNodeCellEdit chooses.</summary>
         public DevExpress.XtraEditors.Repository.RepositoryItem GetNodeCellEdit(TreeListNode node, TreeListColumn column)
         {
-            var e = new GetCustomNodeCellEditEventArgs(column, node, column?.ColumnEdit);
+            var edit = column?.ColumnEdit ?? (column?.UnboundDataType == typeof(bool) ? boolEdit ?? (boolEdit = new DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()) : null);
+            var e = new GetCustomNodeCellEditEventArgs(column, node, edit);
             CustomNodeCellEdit?.Invoke(this, e);
             return e.RepositoryItem;
         }

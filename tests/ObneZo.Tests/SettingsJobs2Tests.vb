@@ -1,0 +1,98 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, further: the timber input control, custom navigation, the catalogues and the nodes' reports, opened as
+''' the main window opens them (user 1 of organisation 1) on a fresh stand-in database.
+''' </summary>
+Public Class SettingsJobs2Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-settings2-")
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Dim ty = o.GetType()
+        Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return CType(p.GetValue(o), T)
+        Return CType(ty.GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o), T)
+    End Function
+
+    ''' <summary>pOpen runs in a main window as its node's action does; pStep runs on the form of type TF once it is shown.</summary>
+    Private Function OnForm(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pStep As Action(Of TF)) As Exception
+        Dim failure As Exception = Nothing, opened As Boolean
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible OrElse Not (opened OrElse f.Modal) Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pStep(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               If Not f.IsDisposed Then f.Close()
+                               main.Close()
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                Try
+                    t.Start()
+                    pOpen(main)
+                    opened = True
+                Catch ex As Exception
+                    failure = ex
+                    main.Close()
+                End Try
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    <Fact>
+    Public Sub InputControl_AMandatoryEntryFieldSaved_IsThenRefusedEmptyInTheTimberEntry()
+        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                       "INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, EINZELSTAMM_CALC, ID_T_ME_STANDARD, STANDART) VALUES (N'ES', N'Einzelstamm', N'EINZEL', 1, 1, 1)",
+                       "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The input control's node: the entry field "group" of capture type 1 ticked mandatory and saved.
+        Dim failure = OnForm(Of Global.ObneZo.F_A_Eingabe_PlichtN)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "EINGABEPLICHT", False),
+            Sub(f)
+                Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(f, "tlEingabe")
+                Dim node = tl.FindNodes(Function(n) CStr(n.Tag) = "uctErfassungsgruppe" AndAlso CStr(n.ParentNode.Tag) = "1" AndAlso CStr(n.ParentNode.ParentNode.Tag) = "xtpHabdaten").Single()
+                tl.FocusedNode = node
+                tl.ToggleCheckCell(node, Field(Of DevExpress.XtraTreeList.Columns.TreeListColumn)(f, "tlcPlicht"))
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the input control", failure)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM EINST_FELD_EING_PLICHT WHERE TREEVIEW = 'HAB' AND MODULE = 'xtpHabdaten' AND ID_T_ERFASSUNGSART = 1 AND FELD = 'uctErfassungsgruppe' AND PLICHT = 1").Rows(0)(0)))
+        ' A new timber list from its node: an entry without the field is refused.
+        Dim refused As String = "", required As Boolean
+        failure = OnForm(Of Global.ObneZo.F_Holz)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
+            Sub(f)
+                Dim tab = f.Controls.Find("xtpKopfdaten", True).Single().Controls(0)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(tab, "bbiSpeichern").PerformClick()
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                required = Field(Of ObraBex.IMidetorControls)(Field(Of Object)(hab, "ucHDS"), "uctErfassungsgruppe").ValueRequired
+                Messages()
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                refused = Messages()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the timber list", failure)
+        Assert.True(required)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+End Class
