@@ -157,8 +157,8 @@ Partial Public Class F_KLR_SollStunden
             Dim q = New Func(Of Integer, Integer, Object)(
                Function(CMon As Integer, CDay As Integer)
                    ' The first row matching month and day wins. If the day has no SOLLSTUNDEN row,
-                   ' Nothing is returned.
-                   Dim ftwObj As Object = Nothing
+                   ' DBNull is returned.
+                   Dim ftwObj As Object = DBNull.Value
                    Dim ftwRow As DataRow
 
                    ' ---- Loop table, check for row

@@ -95,4 +95,23 @@ Public Class SettingsJobs2Tests
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub TargetHours_AYearSavedFromItsNode_ATakenYearRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO SOLLSTUNDEN_KOPF (JAHR, ARBEITSTAGE) VALUES (N'2026', N'250')")
+        Dim refused As String = ""
+        Dim failure = OnForm(Of CalneRio.F_KLR_SollStunden)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "SOLLSTUNDEN", 0),
+            Sub(f)
+                Field(Of Object)(f, "ucnJahr").Value = "2026" ' a new year, as the form begins one when opened (taken: refused)
+                Field(Of Object)(f, "ucnArbeitstage").Value = "248"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                refused = Messages()
+                Field(Of Object)(f, "ucnJahr").Value = "2027"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("FE-G1-26", refused)
+        Assert.Equal("2026 250|2027 248", String.Join("|", DorlaVex.C_Data.Table("SELECT JAHR, ARBEITSTAGE FROM SOLLSTUNDEN_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
+    End Sub
+
 End Class
