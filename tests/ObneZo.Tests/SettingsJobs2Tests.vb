@@ -114,4 +114,35 @@ Public Class SettingsJobs2Tests
         Assert.Equal("2026 250|2027 248", String.Join("|", DorlaVex.C_Data.Table("SELECT JAHR, ARBEITSTAGE FROM SOLLSTUNDEN_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
     End Sub
 
+    <Fact>
+    Public Sub NodeReport_OfTheSelectedAddress_PrintedFromTheReportMenu()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim printed As String = "", menu As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed = String.Join(vbLf, p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR_KU")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.FocusedRowHandle = 0
+                                        gv.SelectRow(0)
+                                        Dim items = Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmDxReport").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).ToList()
+                                        menu = String.Join("|", items.Select(Function(i) i.Name))
+                                        preview.Start()
+                                        items.First(Function(i) i.Name = "ADR02").PerformClick()
+                                        Return New List(Of String)
+                                    End Function)
+        preview.Dispose()
+        Assert.Empty(failures)
+        Assert.Equal("ADR02|ADR01", menu)
+        Assert.Contains("Müller", printed)
+    End Sub
+
 End Class
