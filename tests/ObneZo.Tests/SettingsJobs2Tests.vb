@@ -145,4 +145,36 @@ Public Class SettingsJobs2Tests
         Assert.Contains("Müller", printed)
     End Sub
 
+    <Fact>
+    Public Sub CustomNavigation_AGroupMadeFromTheBarsMenu_IsShownAfterRefresh_ANamelessOneRefused()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET CUSTOM_NODE_EDIT = 1 WHERE ID = 1")
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim refused As String = "", groups As String = ""
+        Dim user As New Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_MenuNBG)().FirstOrDefault(Function(x) x.Visible)
+                                  If d Is Nothing Then Exit Sub
+                                  user.Stop()
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                  refused = Messages()
+                                  Field(Of Object)(d, "uctName").Value = "Eigene Listen"
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                              End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        Dim nbc = Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+                                        ' A right click on the active group's header offers its menu; "add group" is chosen.
+                                        f.GetType().GetMethod("nbc_MouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {nbc, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).First(Function(i) i.Name = "bbiAddGroup").PerformClick()
+                                        groups = String.Join("|", nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).Select(Function(g) g.Tag & "=" & g.Caption))
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        Assert.Empty(failures)
+        Assert.Contains("FE-GL-49", refused)
+        Assert.Contains("CG01=Eigene Listen", groups)
+    End Sub
+
 End Class
