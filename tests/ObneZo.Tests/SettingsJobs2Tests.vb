@@ -146,19 +146,19 @@ Public Class SettingsJobs2Tests
     End Sub
 
     <Fact>
-    Public Sub CustomNavigation_AGroupMadeFromTheBarsMenu_IsShownAfterRefresh_ANamelessOneRefused()
+    Public Sub CustomNavigation_AGroupAndANodeMadeFromTheBarsMenus_AreShownAfterRefresh_ANamelessOneRefused()
         DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET CUSTOM_NODE_EDIT = 1 WHERE ID = 1")
         LanreTo.C_AppSettings.LoadSettings(False)
-        Dim refused As String = "", groups As String = ""
+        Dim refused As String = "", groups As String = "", nodes As String = ""
         Dim user As New Timer With {.Interval = 200}
         AddHandler user.Tick, Sub()
-                                  Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_MenuNBG)().FirstOrDefault(Function(x) x.Visible)
+                                  Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso (TypeOf x Is Global.ObneZo.F_MenuNBG OrElse TypeOf x Is Global.ObneZo.F_MenuTreeNode))
                                   If d Is Nothing Then Exit Sub
                                   user.Stop()
                                   Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
                                   Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
                                   refused = Messages()
-                                  Field(Of Object)(d, "uctName").Value = "Eigene Listen"
+                                  Field(Of Object)(d, "uctName").Value = If(TypeOf d Is Global.ObneZo.F_MenuNBG, "Eigene Listen", "Offene Posten")
                                   Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
                                   Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
                               End Sub
@@ -169,12 +169,24 @@ Public Class SettingsJobs2Tests
                                         user.Start()
                                         Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).First(Function(i) i.Name = "bbiAddGroup").PerformClick()
                                         groups = String.Join("|", nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).Select(Function(g) g.Tag & "=" & g.Caption))
+                                        ' In the new group, a right click on the empty tree offers "add node".
+                                        nbc.ActiveGroup = nbc.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).First(Function(g) CStr(g.Tag) = "CG01")
+                                        Application.DoEvents()
+                                        Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(f, "nbc_tl")
+                                        f.GetType().GetMethod("nbc_tl_MouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tl, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).First(Function(i) i.Name = "bbiAddNode").PerformClick()
+                                        Dim nbcLoad As New Global.ObneZo.C_Main_TreeView
+                                        nbcLoad.nbc_Load(nbc) ' the navigation refreshed, as after a group's change
+                                        ImportJobsTests.FocusNode(f, "CN01_CG01")
+                                        nodes = CStr(Field(Of DevExpress.XtraTreeList.TreeList)(f, "nbc_tl").FocusedNode.GetDisplayText(0))
                                         Return New List(Of String)
                                     End Function)
         user.Dispose()
         Assert.Empty(failures)
         Assert.Contains("FE-GL-49", refused)
         Assert.Contains("CG01=Eigene Listen", groups)
+        Assert.Equal("Offene Posten", nodes)
     End Sub
 
 End Class
