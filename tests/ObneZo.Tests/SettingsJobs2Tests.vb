@@ -188,4 +188,30 @@ Public Class SettingsJobs2Tests
         Assert.Equal("Offene Posten", nodes)
     End Sub
 
+    <Fact>
+    Public Sub ProductsCatalogue_AProductSavedFromItsNode_ATakenNumberRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Brennholz', 1)")
+        Dim refused As String = "", proposed As String = "", reread As String = ""
+        Dim failure = OnForm(Of CalneRio.F_Warenkatalog)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "WARENKATALOG", 0),
+            Sub(f)
+                proposed = Field(Of Object)(f, "ucnNummer").Value ' the next free number
+                Field(Of Object)(f, "ucnNummer").Value = "1"
+                Field(Of Object)(f, "uctLang").Value = "Hackschnitzel"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                refused = Messages()
+                Field(Of Object)(f, "ucnNummer").Value = "7"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Field(Of Object)(f, "uctLang").Value = "" ' a change cancelled: the saved product is read back
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+                reread = Field(Of Object)(f, "uctLang").Value
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal("2", proposed)
+        Assert.Equal("Hackschnitzel", reread)
+        Assert.Contains("FE-GL-02", refused)
+        Assert.Equal("1 Brennholz|7 Hackschnitzel", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, LANG FROM WARENKATALOG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & " " & r(1))))
+    End Sub
+
 End Class

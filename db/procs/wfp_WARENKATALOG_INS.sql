@@ -1,0 +1,5 @@
+-- wfp_WARENKATALOG_INS @ID_ACL, @ID_USERS, @ID_USERS_AND, @NUMMER: a new product of the catalogue under its number;
+-- returns its ID (F_Warenkatalog writes the rest).
+INSERT INTO WARENKATALOG (NUMMER, ID_ACL, ID_USERS, DATUM, ID_USERS_ANDERUNG, DATUM_ANDERUNG)
+VALUES (@NUMMER, @ID_ACL, @ID_USERS, GETDATE(), @ID_USERS_AND, GETDATE());
+SELECT SCOPE_IDENTITY() AS ID;
