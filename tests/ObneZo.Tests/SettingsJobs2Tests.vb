@@ -214,4 +214,31 @@ Public Class SettingsJobs2Tests
         Assert.Equal("1 Brennholz|7 Hackschnitzel", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, LANG FROM WARENKATALOG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & " " & r(1))))
     End Sub
 
+    <Fact>
+    Public Sub MachineLog_AMachineWithItsProductSavedFromItsNode_ATakenNumberRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Maschinenstunde', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MASCHINENBUCH (NUMMER, NAME) VALUES (N'M-1', N'Harvester')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KLR_LOHNARTEN (NUMMER, LANG) VALUES (N'40', N'Maschinenlohn')")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET LANG = N'Zentrale' WHERE ID = 1") ' a new machine begins in the user's organisation, shown by its names
+        Dim refused As String = "", product As String = ""
+        Dim failure = OnForm(Of CalneRio.F_Maschinenbuch)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "MASCHINENBUCH", 0),
+            Sub(f)
+                Field(Of Object)(f, "uctNummer").Value = "M-1"
+                Field(Of Object)(f, "uctName").Value = "Forwarder"
+                Field(Of Object)(f, "uchWarenkatalog").ValueID = "1"
+                Field(Of Object)(f, "uchKLRLohnarten").ValueID = "1" ' its wage type, required
+                Field(Of Object)(f, "uchKLRLohnarten").Value = "40"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                refused = Messages()
+                Field(Of Object)(f, "uctNummer").Value = "M-2"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                product = Field(Of Object)(f, "uchWarenkatalog").ValueLong ' read back with the saved machine
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("FE-GL-02", refused)
+        Assert.Equal("Maschinenstunde", product)
+        Assert.Equal("M-1 Harvester |M-2 Forwarder 1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, NAME, ID_WARENKATALOG FROM MASCHINENBUCH ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2).ToString)))
+    End Sub
+
 End Class
