@@ -241,4 +241,28 @@ Public Class SettingsJobs2Tests
         Assert.Equal("M-1 Harvester |M-2 Forwarder 1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, NAME, ID_WARENKATALOG FROM MASCHINENBUCH ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub LayoutReset_FromTheRibbon_ShowsTheNodesColumnsAgainUnsortedAndUngrouped()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        Dim before As String = "", after As String = "", shown As String = ""
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.Columns(1).Visible = False
+                                        gv.Columns(2).GroupIndex = 0
+                                        gv.Columns(3).SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+                                        Dim state = Function() gv.Columns(1).Visible & " " & gv.GroupCount & " " & gv.Columns(3).SortOrder.ToString
+                                        before = state()
+                                        Messages()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiResetDXconfig").PerformClick()
+                                        shown = Messages()
+                                        after = state()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Equal("False 1 Descending", before)
+        Assert.Contains("IN-GL-01", shown)
+        Assert.Equal("True 0 None", after)
+    End Sub
+
 End Class
