@@ -265,4 +265,27 @@ Public Class SettingsJobs2Tests
         Assert.Equal("True 0 None", after)
     End Sub
 
+    <Fact>
+    Public Sub SecondMainWindow_FromTheRibbon_IsShownAndRegistered_AndClosesAloneAsASecondary()
+        Dim shown As Boolean, firstStays As Boolean, registered As String = ""
+        Dim windows = Function() String.Join("|", CalbeTra.c_mdi.alMDI.Cast(Of Object).Select(Function(x) CStr(x(1))).Where(Function(n) n = "F_Main_Ribb"))
+        Dim failures = InMainWindow(Function(f)
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiMainStart").PerformClick()
+                                        Dim second = Application.OpenForms.OfType(Of Global.ObneZo.F_Main_Ribb)().Single(Function(x) x IsNot f)
+                                        shown = second.Visible
+                                        registered = windows()
+                                        second.Close() ' a secondary window only leaves the window list
+                                        registered &= "/" & windows()
+                                        firstStays = f.Visible AndAlso Not f.IsDisposed
+                                        For Each w In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.Name = "F_MdiArbeitsbereich").ToList()
+                                            w.Close()
+                                        Next
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.True(shown)
+        Assert.Equal("F_Main_Ribb/", registered)
+        Assert.True(firstStays)
+    End Sub
+
 End Class
