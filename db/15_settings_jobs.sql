@@ -1,10 +1,3 @@
--- Issue 26, further (settings): the target hours' holidays (017 F_KLR_SollStunden marks them in its hours grid).
-CREATE TABLE TSM_FEIERTAGE (
-    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    DATUM DATETIME NULL,
-    KURZ NVARCHAR(100) NULL
-)
-GO
 -- A custom navigation group's tile and colour (028 F_MenuNBG and F_MenuTreeNode write them with their CUSTOM_MENU rows).
 ALTER TABLE CUSTOM_MENU ADD FUR_TILE BIT NULL
 GO
