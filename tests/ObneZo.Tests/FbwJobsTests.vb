@@ -1,0 +1,138 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25, forest planning: the forest management plan, opened as the main window opens it, on rows the tests make, on a
+''' fresh stand-in database.
+''' </summary>
+Public Class FbwJobsTests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("fbw-jobs-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>Once a form of type T shows (opened by what runs next), pSteps runs on it and it is closed; the function returned
+    ''' gives what failed. pEndLoop: the loop that shows it is the test's own (a form the program shows without waiting).</summary>
+    Private Function WhenShown(Of T As Form)(pSteps As Action(Of T), Optional pEndLoop As Func(Of Boolean) = Nothing) As Func(Of Exception)
+        Dim failure As Exception = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                   timer.Stop()
+                                   Try
+                                       pSteps(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   Try
+                                       f.Close()
+                                   Catch ex As Exception
+                                       If failure Is Nothing Then failure = ex
+                                   End Try
+                                   If f.Visible Then f.Dispose()
+                                   If pEndLoop IsNot Nothing AndAlso pEndLoop() Then Application.ExitThread()
+                               End Sub
+        timer.Start()
+        Return Function()
+                   timer.Dispose()
+                   Return failure
+               End Function
+    End Function
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim returned As Boolean
+        Dim failed = WhenShown(pSteps, Function() returned)
+        Try
+            pOpen()
+        Catch ex As Exception
+            failed()
+            Throw New Exception("opening; messages: " & Messages(), ex)
+        End Try
+        returned = True
+        If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
+        Dim failure = failed()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>A plan of the owner Waldbauer for 2026 describing his stand 12a (4.5 ha, spruce), opened with the plans' node's
+    ''' Bearbeiten (c_mdiRun.RunF_FBW_Betriebswerk).</summary>
+    Private Sub InPlan(pSteps As Action(Of Global.ObneZo.F_FBW_Betriebswerk))
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'WALDBAUER', N'701', N'Waldbauer', 0)",
+            "INSERT INTO T_FWJ (KURZ) VALUES (N'2026')", "INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')",
+            "INSERT INTO FBW_KOPF (ID_ADR_WALDBESITZER, ID_T_FWJ) VALUES (1, 1)",
+            "INSERT INTO T_QUASATOR (KURZ, WO1, WO_KURZ, WO_LANG, ID_ADR_WB) VALUES (N'12a', N'Nordwald', N'12a', N'Abt. 12a', 1)",
+            "INSERT INTO FBW_BESTANDESBESCHREIBUNG (ID_FBW_KOPF, ID_T_QUASATOR, HEKTAR, BESTANDSFORM) VALUES (1, 1, 4.5, N'Reinbestand')",
+            "INSERT INTO FBW_BAUMARTENBESCHREIBUNG (ID_FBW_KOPF, ID_T_QUASATOR, ID_T_HOLZART, ALTER_JAHRE, FLAECHE, VORRAT) VALUES (1, 1, 1, 60, 4.5, 900)")
+        InForm(Of Global.ObneZo.F_FBW_Betriebswerk)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "FBW_BETRIEB", 1, False), pSteps)
+    End Sub
+
+    <Fact>
+    Public Sub F_FBW_Betriebswerk_StandShown_MapImageSaved_Listed_ThenRenamed()
+        InPlan(Sub(f)
+                   ' The stand's node in the plan's stand tree focused: its description and species fill the form.
+                   Dim tl = CType(M(f, "tlQuasator"), DevExpress.XtraTreeList.TreeList)
+                   tl.SetFocusedNode(tl.FindNodes(Function(x) x.Tag IsNot Nothing AndAlso CType(x.Tag, CalbeTra.MyList).ID = 1).First())
+                   Assert.Equal("12a", M(f, "uchQuasator").Value)
+                   Assert.Equal(4.5D, CDec(M(f, "ucnHektar").Value))
+                   Assert.Equal("FI", M(f, "gvBaumart").GetRowCellValue(0, "HOLZART").ToString)
+                   Click(f, "bbiMapImageSave")
+                   Assert.True(CType(M(f, "bbiMapImage"), DevExpress.XtraBars.BarItem).Enabled)
+                   ' The stand's map images listed; the saved one renamed.
+                   Dim failed = WhenShown(Of Global.ObneZo.F_FBW_BetriebswerkMapImg)(
+                       Sub(i)
+                           Dim gv = M(i, "gvMapImg")
+                           Assert.Equal(1, gv.RowCount)
+                           gv.SetRowCellValue(0, "NAME", "Nordhang")
+                       End Sub)
+                   Click(f, "bbiMapImage")
+                   If failed() IsNot Nothing Then Throw failed()
+               End Sub)
+        Dim k = DorlaVex.C_Data.Table("SELECT ID_FBW_KOPF, ID_T_QUASATOR, ID_USERS, NAME FROM FBW_KOPF_KARTE WHERE KARTE IS NOT NULL")
+        Assert.True(1 = k.Rows.Count, Messages())
+        Assert.Equal("1|1|1|Nordhang", String.Join("|", k.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_FBW_Betriebswerk_MapImageWithoutAStand_IsRefused()
+        InPlan(Sub(f) Click(f, "bbiMapImageSave"))
+        Assert.Contains("FE-MP-04", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM FBW_KOPF_KARTE").Rows.Count)
+    End Sub
+
+End Class
