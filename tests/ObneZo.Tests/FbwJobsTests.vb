@@ -135,4 +135,41 @@ Public Class FbwJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM FBW_KOPF_KARTE").Rows.Count)
     End Sub
 
+    ''' <summary>The care measures' node's Neu (c_mdiRun.RunF_OBRINO_Massnahme of OBRINO_PFLEGE, id 0) on the header page.</summary>
+    Private Sub InNewCareMeasure(pSteps As Action(Of Global.ObneZo.F_OBRINO_Massnahme))
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'JP', N'Jungbestandspflege', 0, 1, 0, 0, 0)")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBRINO_PFLEGE", 0), pSteps)
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_New_Saved_ThenChanged()
+        InNewCareMeasure(Sub(f)
+                             M(f, "ucrBemerkung").Value = "Kultur freischneiden"
+                             Click(f, "bbiSpeichern")
+                         End Sub)
+        ' The saved measure opened again with the node's Bearbeiten, its header read back, and renamed.
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_PFLEGE", 1, False),
+                                                  Sub(f)
+                                                      Assert.Equal("Kultur freischneiden", M(f, "ucrBemerkung").Value)
+                                                      Click(f, "bbiBearbeiten")
+                                                      M(f, "uctName").Value = "PF-Nord"
+                                                      Click(f, "bbiSpeichern")
+                                                  End Sub)
+        Dim k = DorlaVex.C_Data.Table("SELECT NAME, ID_T_OBRINO_MASSNAHMEN, BEMERKUNG, ID_USERS FROM OBRINO_KOPF")
+        Assert.True(1 = k.Rows.Count, Messages())
+        Assert.Equal("PF-Nord|1|Kultur freischneiden|1", String.Join("|", k.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_EndBeforeBegin_IsRefused()
+        InNewCareMeasure(Sub(f)
+                             M(f, "ucdDatumBegin").Value = New Date(2026, 5, 2)
+                             M(f, "ucdDatumEnd").Value = New Date(2026, 5, 1)
+                             Click(f, "bbiSpeichern")
+                             Assert.Contains("FE-GL-43", Messages())
+                             Click(f, "bbiAbbrechen")
+                         End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_KOPF").Rows.Count)
+    End Sub
+
 End Class

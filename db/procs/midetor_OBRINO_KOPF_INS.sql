@@ -1,0 +1,5 @@
+-- midetor_OBRINO_KOPF_INS @pNAME, @pID_T_OBRINO_MASSNAHMEN, @pID_ACL, @pID_USER: a new measure header (F_OBRINO_Massnahme's
+-- first save); its ID in the first cell. The form then writes the header's fields.
+INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_USERS, ID_USERS_ANDERUNG, DATUM, DATUM_ANDERUNG)
+VALUES (@pNAME, @pID_T_OBRINO_MASSNAHMEN, @pID_ACL, @pID_USER, @pID_USER, GETDATE(), GETDATE());
+SELECT SCOPE_IDENTITY() AS ID;
