@@ -173,3 +173,100 @@ Public Class FbwJobsTests
     End Sub
 
 End Class
+
+''' <summary>Issue 25 P10 in the main window (behind the licence check): EUDR statements of the EUDR node submitted to the
+''' program's web API, here a receiver on this machine at the address of the option OBNEZO_WEBAPI_URL.</summary>
+Public Class FbwJobsMainWindowTests
+    Inherits MainWindowTest
+
+    Private ReadOnly _api As New Net.HttpListener
+    Private ReadOnly _received As New List(Of String)
+
+    Public Sub New()
+        MyBase.New("fbw-jobs-main-")
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        _api.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        _api.Start()
+        ' The web API: a login gives a token, a submitted statement its UUID (as the service's callers read them).
+        Dim serve As New Threading.Thread(Sub()
+                                              While _api.IsListening
+                                                  Dim c As Net.HttpListenerContext
+                                                  Try
+                                                      c = _api.GetContext()
+                                                  Catch
+                                                      Exit While
+                                                  End Try
+                                                  Dim body = New IO.StreamReader(c.Request.InputStream).ReadToEnd()
+                                                  SyncLock _received
+                                                      _received.Add(c.Request.Url.AbsolutePath & " " & body)
+                                                  End SyncLock
+                                                  Dim answer = If(c.Request.Url.AbsolutePath.EndsWith("/api/Service/Login"), "{""token"":""t-1""}",
+                                                                  "{""Success"":true,""Data"":{""uuid"":""" & Guid.NewGuid().ToString() & """}}")
+                                                  Dim b = Text.Encoding.UTF8.GetBytes(answer)
+                                                  c.Response.ContentType = "application/json"
+                                                  c.Response.OutputStream.Write(b, 0, b.Length)
+                                                  c.Response.Close()
+                                              End While
+                                          End Sub) With {.IsBackground = True}
+        serve.Start()
+        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_URL", "http://127.0.0.1:" & port & "/")
+        LanviVo.C_Optionen.SetText("EUDR_URL", "https://eudr.invalid/tracesnt")
+        LanviVo.C_Optionen.SetText("EUDR_CLIENT_ID", "eudr-test")
+        LanviVo.C_Optionen.SetText("EUDR_SERVICE_VERSION", "1.4")
+        For Each s In {"INSERT INTO T_OPERATOR_TYPE (KURZ, WERT) VALUES (N'OP', N'OPERATOR')",
+                       "INSERT INTO T_NATIONEN (KURZ_INTER, LANG, KURZ_NATIO) VALUES (N'D', N'Deutschland', N'DE')",
+                       "INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG, EUDR_USERNAME, EUDR_PASSWORT) VALUES (N'FBG', N'801', N'FBG Nord', 0, N'fbg-nord', N'" & LanreTo.C_Password.PasswordEncryptSet("geheim") & "')",
+                       "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_T_NATIONEN_ACTIVITY, ID_ACL, DATUM) VALUES (N'EUDR-2026-1', 1, 1, 1, GETDATE())",
+                       "INSERT INTO ADR_EUDR_KOPF (ID_ADR, ID_EUDR_KOPF) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+    End Sub
+
+    Public Overrides Sub Dispose()
+        _api.Stop()
+        MyBase.Dispose()
+    End Sub
+
+    Private Function Submit() As List(Of String)
+        Return InMainWindow(Function(f)
+                                NetJobsTests.ClickInNode(f, "EUDR", "bbiEudrServiceSubmit")
+                                Return New List(Of String)
+                            End Function)
+    End Function
+
+    <Fact>
+    Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID()
+        For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, HS_HEADING, BESCHREIBUNG, NETTOGEWICHT) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
+                       "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME_TRIVIAL, NAME_WISSENSCHAFTLICH) VALUES (1, N'Fichte', N'Picea abies')",
+                       "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES (geometry::STGeomFromText('POINT(11.5 48.1)', 4326))",
+                       "INSERT INTO EUDR_PRODUKT_PRODUZENT_GEOOBJEKT (ID_EUDR_PRODUZENT, ID_GEO_POSITION) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim failures = Submit()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim shown = Messages()
+        Assert.Contains("IN-G1-20", shown)
+        Dim sent = _received.Single(Function(r) r.StartsWith("/api/EudrService/eudrSubmitDds "))
+        For Each part In {"""Username"":""fbg-nord""", """AuthKey"":""geheim""", """internalReferenceNumber"":""EUDR-2026-1""", """hsHeading"":""4403""",
+                          """scientificName"":""Picea abies""", """name"":""Waldbauer""", """countryOfActivity"":""DE"""}
+            Assert.Contains(part, sent)
+        Next
+        Assert.Matches("""geometryGeojson"":""[^""]+""", sent)
+        Dim uuid = DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0).ToString
+        Assert.True(Guid.TryParse(uuid, Nothing), shown)
+    End Sub
+
+    <Fact>
+    Public Sub EUDR_StatementWithoutProducts_IsRefused()
+        Dim failures = Submit()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Contains("FE-SE-01", Messages())
+        Assert.Empty(_received)
+        Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0)))
+    End Sub
+
+End Class
