@@ -36,11 +36,11 @@ Public Class C_Gen_PlanOBRINO
 
         ' spezial Filter
         specificFilter = ""
-        ' Mid is 1-based, so it drops the first four characters. Example: Mid("OBRINO_PFLEGE", 5)
-        ' gives "PFLEGE". A tag of four characters or fewer gives "" and falls to Case Else. Every
+        ' Mid is 1-based, so it drops the first seven characters. Example: Mid("OBRINO_PFLEGE", 8)
+        ' gives "PFLEGE". A tag of seven characters or fewer gives "" and falls to Case Else. Every
         ' category filter therefore relies on the "OBRINO_" tag prefix used by VisibleInNodes and
         ' GetPreviewConfig.
-        Select Case Mid(pNodeTag, 5)
+        Select Case Mid(pNodeTag, 8)
             Case "HOLZEINSCHLAG"
                 specificFilter = "T_OBRINO_MASSNAHMEN.IST_HOLZEINSCHLAG =1"
             Case "PFLANZUNG"

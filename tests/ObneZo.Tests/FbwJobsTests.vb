@@ -237,13 +237,15 @@ Public Class FbwJobsTests
 
 End Class
 
-''' <summary>Issue 25 P10 in the main window (behind the licence check): EUDR statements of the EUDR node submitted to the
-''' program's web API, here a receiver on this machine at the address of the option OBNEZO_WEBAPI_URL.</summary>
+''' <summary>Issue 25 in the main window (behind the licence check): the care measures' node lists a measure (P3); EUDR
+''' statements of the EUDR node submitted to the program's web API, here a receiver on this machine at the address of
+''' the option OBNEZO_WEBAPI_URL (P10).</summary>
 Public Class FbwJobsMainWindowTests
     Inherits MainWindowTest
 
     Private ReadOnly _api As New Net.HttpListener
     Private ReadOnly _received As New List(Of String)
+    Private ReadOnly _url As String
 
     Public Sub New()
         MyBase.New("fbw-jobs-main-")
@@ -251,7 +253,8 @@ Public Class FbwJobsMainWindowTests
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
-        _api.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        _url = "http://127.0.0.1:" & port & "/"
+        _api.Prefixes.Add(_url)
         _api.Start()
         ' The web API: a login gives a token, a submitted statement its UUID (as the service's callers read them).
         Dim serve As New Threading.Thread(Sub()
@@ -275,7 +278,34 @@ Public Class FbwJobsMainWindowTests
                                               End While
                                           End Sub) With {.IsBackground = True}
         serve.Start()
-        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_URL", "http://127.0.0.1:" & port & "/")
+    End Sub
+
+    Public Overrides Sub Dispose()
+        _api.Stop()
+        MyBase.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub OBRINO_TheCareMeasuresNode_ListsASavedMeasure()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'JP', N'Jungbestandspflege', 0, 1, 0, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'PF-Nord', 1, 1, 1, GETDATE())")
+        Dim listed As New List(Of String)
+        Dim failures = InMainWindow(Function(f)
+                                        NetJobsTests.ClickInNode(f, "OBRINO_PFLEGE", "bbiAktualisieren")
+                                        Dim gv = DirectCast(f.GetType().GetProperty("gvMain", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        For i = 0 To gv.DataRowCount - 1
+                                            listed.Add(gv.GetRowCellValue(i, "NAME").ToString)
+                                        Next
+                                        Dim shown = Messages()
+                                        Return If(shown = "", New List(Of String), New List(Of String) From {shown})
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal({"PF-Nord"}, listed)
+    End Sub
+
+    ''' <summary>The web API's settings, an address with its EUDR service account and its statement EUDR-2026-1.</summary>
+    Private Sub EudrStatement()
+        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_URL", _url)
         LanviVo.C_Optionen.SetText("EUDR_URL", "https://eudr.invalid/tracesnt")
         LanviVo.C_Optionen.SetText("EUDR_CLIENT_ID", "eudr-test")
         LanviVo.C_Optionen.SetText("EUDR_SERVICE_VERSION", "1.4")
@@ -288,11 +318,6 @@ Public Class FbwJobsMainWindowTests
         Next
     End Sub
 
-    Public Overrides Sub Dispose()
-        _api.Stop()
-        MyBase.Dispose()
-    End Sub
-
     Private Function Submit() As List(Of String)
         Return InMainWindow(Function(f)
                                 NetJobsTests.ClickInNode(f, "EUDR", "bbiEudrServiceSubmit")
@@ -302,6 +327,7 @@ Public Class FbwJobsMainWindowTests
 
     <Fact>
     Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID()
+        EudrStatement()
         For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, HS_HEADING, BESCHREIBUNG, NETTOGEWICHT) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
                        "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME_TRIVIAL, NAME_WISSENSCHAFTLICH) VALUES (1, N'Fichte', N'Picea abies')",
                        "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)",
@@ -325,6 +351,7 @@ Public Class FbwJobsMainWindowTests
 
     <Fact>
     Public Sub EUDR_StatementWithoutProducts_IsRefused()
+        EudrStatement()
         Dim failures = Submit()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("FE-SE-01", Messages())
