@@ -172,6 +172,42 @@ Public Class FbwJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_KOPF").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_MapImageSaved_Listed_ThenRenamed()
+        InNewCareMeasure(Sub(f)
+                             ' Before the measure is saved there is nothing to keep an image for.
+                             Click(f, "bbiMapImageSave")
+                             Assert.Contains("FE-GL-01", Messages())
+                             Click(f, "bbiSpeichern")
+                         End Sub)
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_PFLEGE", 1, False),
+                                                  Sub(f)
+                                                      Click(f, "bbiMapImageSave")
+                                                      Assert.True(CType(M(f, "bbiMapImage"), DevExpress.XtraBars.BarItem).Enabled)
+                                                      Dim failed = WhenShown(Of Global.ObneZo.F_OBRINO_MassnahmeMapImg)(
+                                                          Sub(i)
+                                                              Dim gv = M(i, "gvMapImg")
+                                                              Assert.Equal(1, gv.RowCount)
+                                                              gv.SetRowCellValue(0, "NAME", "Kultur")
+                                                          End Sub)
+                                                      Click(f, "bbiMapImage")
+                                                      If failed() IsNot Nothing Then Throw failed()
+                                                  End Sub)
+        Dim k = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, ID_USERS, NAME FROM OBRINO_KOPF_KARTE WHERE KARTE IS NOT NULL")
+        Assert.True(1 = k.Rows.Count, Messages())
+        Assert.Equal("1|1|Kultur", String.Join("|", k.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub OBRINO_MeasureDeletedWithItsNodesLoeschen()
+        Sql("INSERT INTO OBRINO_KOPF (NAME, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'PF-Nord', 1, 1, GETDATE())")
+        Dim ok = Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "OBRINO_PFLEGE", "1")
+        Dim shown = Messages()
+        Assert.True(ok, shown)
+        Assert.Contains("SI-GL-02", shown)
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_GELOESCHT FROM OBRINO_KOPF").Rows(0)(0)))
+    End Sub
+
     ''' <summary>Once the system's open-file dialog shows, it is answered with pFile (as a user picks it).</summary>
     Private Shared Function WhenFileAsked(pFile As String) As Timer
         Dim t As New Timer With {.Interval = 100}
