@@ -73,4 +73,75 @@ Public Class AdrJobs3Tests
         Assert.Equal("FI", DorlaVex.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR WHERE ID = 1").Rows(0)(0).ToString)
     End Sub
 
+    ''' <summary>Runs pOpen; each step runs once on the first shown form of its type, in their order (a step may open the
+    ''' next step's dialog).</summary>
+    Private Shared Sub WithSteps(ByVal pOpen As Action, ParamArray pSteps() As Tuple(Of Type, Action(Of Form)))
+        Dim failure As Exception = Nothing, done As Integer = 0
+        ' A timer a step: a step's modal dialog runs its own loop, where the next step's timer ticks.
+        Dim timers = pSteps.Select(Function(s, n)
+                                       Dim t As New Timer With {.Interval = 200}
+                                       AddHandler t.Tick, Sub()
+                                                              Dim w = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType Is s.Item1 AndAlso x.Visible)
+                                                              If done <> n OrElse w Is Nothing Then Exit Sub
+                                                              t.Stop()
+                                                              done += 1
+                                                              Try
+                                                                  s.Item2.Invoke(w)
+                                                              Catch ex As Exception
+                                                                  If failure Is Nothing Then failure = ex
+                                                                  w.Close()
+                                                              End Try
+                                                          End Sub
+                                       t.Start()
+                                       Return t
+                                   End Function).ToList
+        pOpen()
+        timers.ForEach(Sub(t) t.Dispose())
+        If failure IsNot Nothing Then Throw New Exception("in a step", failure)
+        Assert.True(done = pSteps.Length, "steps run: " & done)
+    End Sub
+
+    Private Shared Function StepOn(Of T As Form)(ByVal pAct As Action(Of T)) As Tuple(Of Type, Action(Of Form))
+        Return Tuple.Create(GetType(T), New Action(Of Form)(Sub(w) pAct(DirectCast(w, T))))
+    End Function
+
+    <Fact>
+    Public Sub OfficeDocument_WrittenSavedThenOpenedChangedAndSaved()
+        Dim shown As String = ""
+        Dim failures = InMainWindow(Function(m)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "DOK_OFFICE", False)
+                                        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_DokumenteOffice)().Single()
+                                        ' A new document written and saved under a name asked for.
+                                        WithSteps(Sub() Click(f, "bbiNeuDoc"),
+                                                  StepOn(Of Global.ObneZo.F_DokumenteRichEdit)(Sub(w)
+                                                                                                   Field(Of Control)(w, "recData").Text = "Holzliste Revier Nord"
+                                                                                                   Click(w, "FileSaveItem1")
+                                                                                                   Click(w, "bbiClose")
+                                                                                               End Sub),
+                                                  StepOn(Of CalneRio.F_InputBox)(Sub(w)
+                                                                                     Field(Of Control)(w, "txtEdit").Text = "Holzliste"
+                                                                                     Field(Of DevExpress.XtraEditors.SimpleButton)(w, "bOK").PerformClick()
+                                                                                 End Sub))
+                                        ' Listed, opened from the list, changed and saved again.
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        Assert.Equal("Holzliste.docx", gv.GetRowCellValue(0, "DOKUMENT").ToString)
+                                        gv.FocusedRowHandle = 0
+                                        WithSteps(Sub() Click(f, "bbiBearbeiten"),
+                                                  StepOn(Of Global.ObneZo.F_DokumenteRichEdit)(Sub(w)
+                                                                                                   Dim rec = Field(Of Control)(w, "recData")
+                                                                                                   shown = rec.Text
+                                                                                                   rec.Text = shown & ", Eiche"
+                                                                                                   Click(w, "FileSaveItem1")
+                                                                                                   Click(w, "bbiClose")
+                                                                                               End Sub))
+                                        f.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal("Holzliste Revier Nord", shown)
+        Dim d = DorlaVex.C_Data.Table("SELECT DOKUMENT, DOKUMENT_TYP, DOKUMENT_FILE FROM DOKUMENTE_OFFICE").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Holzliste.docx|DOC", d("DOKUMENT").ToString & "|" & d("DOKUMENT_TYP").ToString)
+        Assert.Equal("Holzliste Revier Nord, Eiche", System.Text.Encoding.Default.GetString(DirectCast(d("DOKUMENT_FILE"), Byte())))
+    End Sub
+
 End Class

@@ -1,0 +1,8 @@
+// Stand-in for the DevExpress library: DevExpress.XtraRichEdit.UI.FileSaveItem.
+namespace DevExpress.XtraRichEdit.UI
+{
+    /// <summary>The rich-edit bar item of the FileSave command: its controller runs it on its control.</summary>
+    public class FileSaveItem : DevExpress.XtraBars.BarButtonItem
+    {
+    }
+}
