@@ -108,6 +108,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
             s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
+            // INSERT INTO t (cols) ( SELECT ... ): the rows of a select in parentheses (F_Scheduler's links of an appointment).
+            s = Regex.Replace(s, @"^(\s*INSERT\s+INTO\s+[\w.""]+\s*\([^()]*\)\s*)\(\s*(SELECT\b.*)\)\s*;?\s*$", "$1$2", I | RegexOptions.Singleline);
             // INSERT ... VALUES (...) INSERT INTO ...: two statements on one line (a drawn map object's position and its link row).
             s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);

@@ -144,4 +144,29 @@ Public Class AdrJobs3Tests
         Assert.Equal("Holzliste Revier Nord, Eiche", System.Text.Encoding.Default.GetString(DirectCast(d("DOKUMENT_FILE"), Byte())))
     End Sub
 
+    <Fact>
+    Public Sub Calendar_AppointmentSaved_ShownAgainAfterReopening()
+        Dim listed As String = "", saved As String = ""
+        Dim failures = InMainWindow(Function(m)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
+                                        Dim f = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
+                                        ' A new appointment, as a double click on a free time asks for it, saved in the appointment form.
+                                        WithSteps(Sub() Field(Of DevExpress.XtraScheduler.SchedulerControl)(f, "SchedulerControl1").CreateNewAppointment(),
+                                                  StepOn(Of CalneRio.F_SchedulerNote)(Sub(w)
+                                                                                          Field(Of Control)(w, "tbSubject").Text = "Holzverkauf Revier Nord"
+                                                                                          Field(Of Button)(w, "btnOk").PerformClick()
+                                                                                      End Sub))
+                                        saved = Messages()
+                                        f.Close()
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
+                                        Dim again = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
+                                        listed = String.Join("|", Field(Of DevExpress.XtraScheduler.SchedulerStorage)(again, "SchedulerStorage1").Appointments.Select(Function(a) a.Subject))
+                                        again.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Contains("IN-AD-09", saved)
+        Assert.Equal("Holzverkauf Revier Nord", listed)
+    End Sub
+
 End Class

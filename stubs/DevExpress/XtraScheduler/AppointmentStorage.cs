@@ -7,8 +7,12 @@ namespace DevExpress.XtraScheduler
     public class AppointmentStorage : System.Collections.Generic.List<Appointment>
     {
         internal SchedulerStorage Owner;
-        public object DataSource { get; set; }
-        public string DataMember { get; set; } = "";
+        object dataSource;
+        string dataMember = "";
+        /// <summary>Bound as the vendor's storage binds: setting the source (or its member) reads the appointments at once.</summary>
+        public object DataSource { get { return dataSource; } set { dataSource = value; Reload(); } }
+        public string DataMember { get { return dataMember; } set { dataMember = value ?? ""; Reload(); } }
+        void Reload() { if (Owner != null) Owner.RefreshData(); else Load(); }
         public bool ResourceSharing { get; set; }
         public AppointmentMappingInfo Mappings { get; } = new AppointmentMappingInfo();
         public AppointmentCustomFieldMappingCollection CustomFieldMappings { get; } = new AppointmentCustomFieldMappingCollection();
