@@ -1,0 +1,9 @@
+-- midetor_ADR_ZUGEORDADR_SEL @ID_ADR: the addresses that a contact person (@ID_ADR as ADR_ANSPRECH.ID_ADR_ANSPP) is
+-- assigned to, with their fields (the assigned addresses tab's grid; its picker reads the assigned address as
+-- ID_ADR_ANSPP and its save writes it back to ADR_ANSPRECH.ID_ADR).
+SELECT ADR_ANSPRECH.ID, ADR_ANSPRECH.ID_ADR AS ID_ADR_ANSPP, ADR.NUMMER, ADR.KURZBEZEICHNUNG, ADR.FIRMA, ADR.VORNAME, ADR.NAME,
+       ADR.TELEFON, ADR.TELEFAX, ADR.MOBIL, ADR.EMAIL, ADR.BEMERKUNG
+FROM ADR_ANSPRECH
+INNER JOIN ADR ON ADR.ID = ADR_ANSPRECH.ID_ADR
+WHERE ADR_ANSPRECH.ID_ADR_ANSPP = @ID_ADR
+ORDER BY ADR.NAME, ADR.VORNAME;
