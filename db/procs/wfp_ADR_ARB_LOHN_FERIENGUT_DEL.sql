@@ -1,0 +1,3 @@
+-- wfp_ADR_ARB_LOHN_FERIENGUT_DEL @ID, @ID_USERS: deletes a row of ADR_ARB_LOHN_FERIENGUT (the wage tab's detail dialog
+-- F_Adr_Arb_Lohn_Daten).
+DELETE FROM ADR_ARB_LOHN_FERIENGUT WHERE ID = @ID;

@@ -1,0 +1,4 @@
+-- wfp_ADR_ARB_LOHN_FREI_GUTHABEN_DEL @ID, @ID_USERS: deletes a row of ADR_ARB_LOHN_FREI_GUTHABEN (the wage tab's detail
+-- dialog
+-- F_Adr_Arb_Lohn_Daten).
+DELETE FROM ADR_ARB_LOHN_FREI_GUTHABEN WHERE ID = @ID;

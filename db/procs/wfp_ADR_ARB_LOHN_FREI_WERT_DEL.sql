@@ -1,0 +1,3 @@
+-- wfp_ADR_ARB_LOHN_FREI_WERT_DEL @ID, @ID_USERS: deletes a row of ADR_ARB_LOHN_FREI_WERT (the wage tab's detail dialog
+-- F_Adr_Arb_Lohn_Daten).
+DELETE FROM ADR_ARB_LOHN_FREI_WERT WHERE ID = @ID;
