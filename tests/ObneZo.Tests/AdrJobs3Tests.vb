@@ -169,4 +169,95 @@ Public Class AdrJobs3Tests
         Assert.Equal("Holzverkauf Revier Nord", listed)
     End Sub
 
+    ''' <summary>The address's tab pTab as the main window's tab items open it (C_Adr.RunAdrFormTab); pStep on the tab, then
+    ''' the tab closed; what the step showed is returned.</summary>
+    Private Function InTab(ByVal pIdAdr As Integer, ByVal pTab As String, ByVal pStep As Action(Of Control), ParamArray pDialogs() As Tuple(Of Type, Action(Of Form))) As String
+        Dim shown As String = ""
+        Dim failures = InMainWindow(Function(m)
+                                        WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, pIdAdr, False, pTab),
+                                                  {StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
+                                                                                                   Messages()
+                                                                                                   Try
+                                                                                                       pStep(w.Controls(0))
+                                                                                                   Finally
+                                                                                                       shown = Messages()
+                                                                                                       ' A refused save leaves the tab editing: cancelled, as the user would.
+                                                                                                       If Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then Click(w.Controls(0), "bbiAbbrechen")
+                                                                                                       w.Close()
+                                                                                                   End Try
+                                                                                               End Sub)}.Concat(pDialogs).ToArray)
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Return shown
+    End Function
+
+    Private Shared Function Grid(o As Object, n As String) As DevExpress.XtraGrid.Views.Grid.GridView
+        Return Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(o, n)
+    End Function
+
+    <Fact>
+    Public Sub AssignedAddressesTab_ListsTheAddressesOfTheContactPerson()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME) VALUES (N'1002', N'KI', N'Kiefer', N'Karl')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'AP', N'Ansprechpartner', N'ANSPP')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (2, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_ANSPRECH (ID_ADR, ID_ADR_ANSPP) VALUES (1, 2)")
+        Dim listed As String = ""
+        InTab(2, CalneRio.C_Adr.TabZuAdr, Sub(uc)
+                                              Dim gv = Grid(uc, "gvZuadr")
+                                              listed = gv.GetRowCellValue(0, "NAME").ToString & "|" & gv.RowCount & "|" & Field(Of Object)(uc, "uchAdrZuadr").ValueID.ToString
+                                          End Sub)
+        Assert.Equal("Fichte|1|1", listed)
+    End Sub
+
+    <Fact>
+    Public Sub ContributionsTab_ListsTheContributionsWithTheirSum()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_BEITRAGTYP (NUMMER, LANG) VALUES (N'FL', N'Flächenbeitrag')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_BEITRAEGE (ID_ADR, ID_T_BEITRAGTYP, FIXBEITRAG, FLACHE, FLACHENBEIRTRAG, ANGEFANGENE) VALUES (1, 1, 10, 2.5, 4, 1)")
+        Dim listed As String = ""
+        InTab(1, CalneRio.C_Adr.TabBeitrag, Sub(uc)
+                                                Dim gv = Grid(uc, "gvBeitrag")
+                                                listed = CDec(gv.GetRowCellValue(0, "SUM_BEITRAG")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "|" & Field(Of Object)(uc, "uchBeitragTyp").Value.ToString
+                                            End Sub)
+        Assert.Equal("22.00|FL", listed)
+    End Sub
+
+    ''' <summary>The wage tab of an employee: a wage group from yesterday to pUntil saved in the tab's dialog; what the tab
+    ''' shows then and the messages are returned.</summary>
+    Private Function WageGroupSaved(ByVal pUntil As Date, ByRef pShown As String) As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'MA', N'Mitarbeiter', N'ARBEI')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KLR_MITARBEIT_FUNKT (NUMMER, LANG, UNZULASSIG) VALUES (N'L3', N'Lohngruppe 3', 0)")
+        Dim read As String = ""
+        pShown = InTab(1, CalneRio.C_Adr.TabLohn, Sub(uc)
+                                                      Field(Of DevExpress.XtraEditors.SimpleButton)(uc, "sbLohnGruppe").PerformClick()
+                                                      read = Field(Of Object)(uc, "uchLohngruppe").Value.ToString & "|" & Field(Of Object)(uc, "ucnKostenSatz").Value.ToString
+                                                  End Sub,
+                       StepOn(Of CalneRio.F_Adr_Arb_Lohn_Daten)(Sub(w)
+                                                                    Click(w, "bbiNeu")
+                                                                    Field(Of Object)(w, "ucdDatumVonLohnGr").Value = Now.Date.AddDays(-1)
+                                                                    Field(Of Object)(w, "ucdDatumBisLohnGr").Value = pUntil
+                                                                    Field(Of Object)(w, "uchMitarbeitFunktLohnGr").ValueID = "1"
+                                                                    Field(Of Object)(w, "ucnKostenSatz").Value = "42"
+                                                                    Click(w, "bbiSpeichern")
+                                                                    If Field(Of DevExpress.XtraBars.BarButtonItem)(w, "bbiSpeichern").Enabled Then Click(w, "bbiAbbrechen")
+                                                                    w.Close()
+                                                                End Sub))
+        Return read
+    End Function
+
+    <Fact>
+    Public Sub WageTab_AWageGroupSavedInItsDialog_IsShownOnTheTab()
+        Dim shown As String = ""
+        Assert.Equal("L3|42,00", WageGroupSaved(Now.Date.AddDays(30), shown))
+    End Sub
+
+    <Fact>
+    Public Sub WageTab_AWageGroupEndingBeforeItStarts_IsRefused()
+        Dim shown As String = ""
+        WageGroupSaved(Now.Date.AddDays(-2), shown)
+        Assert.Contains("FE-GL-43", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ADR_ARB_LOHN_LOHNGRUPPE").Rows.Count)
+    End Sub
+
 End Class
