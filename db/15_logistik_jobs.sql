@@ -3,9 +3,7 @@
 -- The means of transport offered first in the assistant's menu (F_BRIRIVO_TA_Assistant.ValueData_Transportmittel).
 ALTER TABLE T_TRANSPORTMITTEL ADD STANDART BIT NULL
 GO
--- The contract's pick-up storage place and that place's position: where the transport assistant from contracts
+-- The contract's pick-up storage place (its position, ADR_LAGERPLATZ.ID_GEO_POSITION, is in 15_adr_jobs.sql): where the transport assistant from contracts
 -- (ucGridTaAssitent.FillFromVertrag) takes an order's position from when the contract has none of its own.
 ALTER TABLE VERTRAG_KOPF ADD ID_ADR_LAGERPLATZ_ES INT NULL
-GO
-ALTER TABLE ADR_LAGERPLATZ ADD ID_GEO_POSITION INT NULL
 GO
