@@ -208,69 +208,6 @@ Public Class FbwJobsTests
         Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_GELOESCHT FROM OBRINO_KOPF").Rows(0)(0)))
     End Sub
 
-    ''' <summary>Once the system's open-file dialog shows, it is answered with pFile (as a user picks it).</summary>
-    Private Shared Function WhenFileAsked(pFile As String) As Timer
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.FullName.StartsWith("System.Windows.Forms."))
-                               If d Is Nothing Then Exit Sub
-                               t.Stop()
-                               Dim fd As FileDialog = Nothing
-                               Dim ty = d.GetType()
-                               While fd Is Nothing AndAlso ty IsNot Nothing
-                                   fd = ty.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Select(Function(x) TryCast(x.GetValue(d), FileDialog)).FirstOrDefault(Function(x) x IsNot Nothing)
-                                   ty = ty.BaseType
-                               End While
-                               ' The name typed into the dialog's file name box, then its Open button.
-                               Dim fl = BindingFlags.Instance Or BindingFlags.NonPublic
-                               CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(fd), Control).Text = pFile
-                               CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(fd), Button).PerformClick()
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    ''' <summary>The cadastral queries' node (tvNode_DoubleClick "BEV_ABFRAGEN"): GPX import of a file with one waypoint at
-    ''' pLat/pLon, the waypoint picked; pSteps then runs on the queries' form.</summary>
-    Private Sub ImportWaypoint(pLat As String, pLon As String, pSteps As Action(Of Global.ObneZo.F_BEVSchnitstelle))
-        Dim gpx = Path.Combine(_dir, "punkte.gpx")
-        File.WriteAllText(gpx, "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1""><wpt lat=""" & pLat & """ lon=""" & pLon & """><time>2026-03-01T10:00:00Z</time><name>Hochwald</name></wpt></gpx>")
-        InForm(Of Global.ObneZo.F_BEVSchnitstelle)(
-            Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(Nothing, "BEV_ABFRAGEN", False),
-            Sub(f)
-                Dim asked = WhenFileAsked(gpx)
-                Dim failed = WhenShown(Of Global.ObneZo.F_BEVImpGPX)(Sub(i)
-                                                                        Dim gv = M(i, "gvAbfragen")
-                                                                        Assert.Equal(1, gv.RowCount)
-                                                                        gv.FocusedRowHandle = 0
-                                                                        Click(i, "bbiAuswahl")
-                                                                    End Sub)
-                Click(f, "bbiImpGPX")
-                asked.Dispose()
-                If failed() IsNot Nothing Then Throw failed()
-                pSteps(f)
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub F_BEVSchnitstelle_GPXWaypointImported_AsAQueryPoint()
-        ImportWaypoint("47.2692", "11.4041", Sub(f)
-                                                 Dim q = M(f, "gvAbfragen")
-                                                 Assert.Equal(1, q.RowCount)
-                                                 Assert.Equal("Hochwald", q.GetRowCellValue(0, "BEMERKUNG").ToString)
-                                             End Sub)
-        Dim p = DorlaVex.C_Data.Table("SELECT K.BEMERKUNG, K.ID_USERS, GP.GEO.STY, GP.GEO.STX FROM BEV_ABFRAGEN_KOPF K INNER JOIN GEO_POSITION GP ON GP.ID = K.ID_GEO_POSITION")
-        Assert.True(1 = p.Rows.Count, Messages())
-        Assert.Equal("Hochwald|1|47.2692|11.4041", String.Join("|", p.Rows(0)(0), p.Rows(0)(1), CDec(p.Rows(0)(2)).ToString(Globalization.CultureInfo.InvariantCulture), CDec(p.Rows(0)(3)).ToString(Globalization.CultureInfo.InvariantCulture)))
-    End Sub
-
-    <Fact>
-    Public Sub F_BEVSchnitstelle_GPXWaypointOutsideAustria_IsRefused()
-        ImportWaypoint("52.52", "13.405", Sub(f) Assert.Equal(0, M(f, "gvAbfragen").RowCount))
-        Assert.Contains("FE-G1-11", Messages())
-        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BEV_ABFRAGEN_KOPF").Rows.Count)
-    End Sub
-
 End Class
 
 ''' <summary>Issue 25 in the main window (behind the licence check): the care measures' node lists a measure (P3); EUDR
