@@ -180,13 +180,10 @@ Public Class ObneZoMainWalkTests
         {"bbiExportToRTF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
         {"bbiExportToText", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
         {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
-        {"bbiBearbeitenQuick", "017 F_AdresseDM's quick edit: its data module's tables are not filled"},
-        {"bbiTAAssistantAusWB", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAAssistantAusRech", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAAssistantAusBM", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAAssistantAusDC", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAPlanAusWB", "transport assistant and planning (issue 24 L4) not done"},
-        {"bbiTAPlanAusRech", "transport assistant and planning (issue 24 L4) not done"}}
+        {"bbiTAAssistantAusWB", "runs on a wood owner's contract (LogistikJobs2Tests); on a database without one its assistant list throws (not followed up)"},
+        {"bbiTAAssistantAusRech", "the transport assistant from a customer's contract (issue 24 L4) not done"},
+        {"bbiTAPlanAusWB", "the transport planning (issue 24 L4) not done"},
+        {"bbiTAPlanAusRech", "the transport planning (issue 24 L4) not done"}}
 
     ''' <summary>
     ''' Every item of the ribbon (and so of the grid's menu, which repeats the ribbon's groups), clicked once on the first node
