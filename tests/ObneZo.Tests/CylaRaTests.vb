@@ -24,6 +24,7 @@ Public Class CylaRaTests
         End Using
         Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
         ' As the program at its start: the reports' connection, the user, ACL and language that C_Reports hands on.
+        C_RepSharedData.CloseSqlConnection()
         C_RepSharedData.SetConnectionString = _connStr
         LanviVo.C_SharedData.ID_User = 1
         LanviVo.C_SharedData.ID_ACL = 1

@@ -38,7 +38,7 @@ Public Class HabJobsTests
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
+                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault(Function(o) o.Visible)
                                ' A modeless form is done with its Shown (which may pump messages) once the opening call returned.
                                If f Is Nothing OrElse Not f.Visible OrElse Not (opened OrElse f.Modal) Then Exit Sub
                                t.Stop()
@@ -226,7 +226,7 @@ Public Class HabJobsTests
         ' The user picks the unit Nord in the unit choice.
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault(Function(o) o.Visible)
                                If g Is Nothing OrElse Not g.Visible Then Exit Sub
                                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(g, "gvHelp")
                                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("ID").ToString = "2")

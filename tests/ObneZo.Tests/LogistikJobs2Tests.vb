@@ -26,7 +26,7 @@ Public Class LogistikJobs2Tests
     Private Shared Function OnDialog(Of T As Form)(ByVal pStep As Action(Of T), ByVal pFailure As List(Of Exception)) As Timer
         Dim tm As New Timer With {.Interval = 300}
         AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                 If d Is Nothing OrElse Not d.Visible Then Exit Sub
                                 tm.Stop()
                                 Try

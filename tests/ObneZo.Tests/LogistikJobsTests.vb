@@ -63,7 +63,7 @@ Public Class LogistikJobsTests
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                 If f Is Nothing OrElse Not f.Visible Then Exit Sub
                                 tm.Stop()
                                 Try

@@ -43,7 +43,7 @@ Public Class MessageUserTests
         Dim failure As Exception = Nothing, done As Boolean = False
         Dim timer As New Timer() With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                    If done OrElse f Is Nothing OrElse Not f.Visible Then Return
                                    done = True
                                    f.BeginInvoke(New Action(Sub()

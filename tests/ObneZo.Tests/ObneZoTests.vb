@@ -51,6 +51,8 @@ Public MustInherit Class FreshDatabaseTest
         Environment.SetEnvironmentVariable("OBNEZO_DB_SCHEMA", Nothing)
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the reports' and logistics' own connections still name an earlier test's database
+        SoltaRo.C_LogistikDLL.CloseSqlConnection()
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
         ' Each test is a fresh start of the program: windows that earlier tests left in the window list don't count
         ' against its cap of open windows.

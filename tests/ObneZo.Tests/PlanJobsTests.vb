@@ -51,7 +51,7 @@ Public Class PlanJobsTests
         Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                    If f Is Nothing OrElse Not f.Visible Then Exit Sub
                                    timer.Stop()
                                    Try

@@ -41,7 +41,7 @@ Public Class RechJobs2Tests
     Private Shared Function OnDialog(Of T As Form)(pSteps As Action(Of T), failures As List(Of Exception)) As Timer
         Dim tm As New Timer With {.Interval = 100}
         AddHandler tm.Tick, Sub()
-                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                 If d Is Nothing OrElse Not d.Visible Then Exit Sub
                                 tm.Stop()
                                 Try

@@ -26,7 +26,7 @@ Public Class SettingsJobs2Tests
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault()
+                               Dim f = Application.OpenForms.OfType(Of TF)().FirstOrDefault(Function(o) o.Visible)
                                If f Is Nothing OrElse Not f.Visible OrElse Not (opened OrElse f.Modal) Then Exit Sub
                                t.Stop()
                                Try

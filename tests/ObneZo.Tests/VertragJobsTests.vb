@@ -156,7 +156,7 @@ Public Class VertragJobsTests
         Dim failure As Exception = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault()
+                               Dim g = Application.OpenForms.OfType(Of ObraBex.GridHelp)().FirstOrDefault(Function(o) o.Visible)
                                If g Is Nothing OrElse Not g.Visible Then Exit Sub
                                t.Stop()
                                Try

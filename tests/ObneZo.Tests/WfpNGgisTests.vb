@@ -141,7 +141,7 @@ Public Class WfpNGgisTests
         Dim seen As String = Nothing
         Dim tm As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
-                                Dim w = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                Dim w = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                 If w Is Nothing OrElse Not w.Visible Then Exit Sub
                                 tm.Stop()
                                 seen = look(w)
