@@ -23,7 +23,7 @@ Public Class LogistikJobs2Tests
     End Sub
 
     ''' <summary>pStep on the dialog of type T once it is shown (the ribbon item's action waits for it); what it throws is kept.</summary>
-    Private Shared Function OnDialog(Of T As Form)(ByVal pStep As Action(Of T), ByVal pFailure As List(Of Exception)) As Timer
+    Friend Shared Function OnDialog(Of T As Form)(ByVal pStep As Action(Of T), ByVal pFailure As List(Of Exception)) As Timer
         Dim tm As New Timer With {.Interval = 300}
         AddHandler tm.Tick, Sub()
                                 Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
