@@ -94,6 +94,10 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT tsql_vm.MENGE - IFNULL((SELECT SUM(tsql_hab.MENGE) FROM HAB_RECH_DATA tsql_hrd INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB "
                 + "WHERE tsql_hrd.ID_VERTRAG_MENGEN = tsql_vm.ID" + (m.Groups[1].Value.ToUpperInvariant() == "VERRECHNET" ? " AND EXISTS (SELECT 1 FROM RECH_HOLZ_HAB WHERE RECH_HOLZ_HAB.ID_HAB = tsql_hab.ID)" : "")
                 + "), 0) FROM VERTRAG_MENGEN tsql_vm WHERE tsql_vm.ID = " + m.Groups[2].Value + ")", I);
+            // The database's function f_wfp_VERTRAG_MENGEN_BEBUCHT(line, organisation): what of a contract's quantity line is booked,
+            // the lots assigned to it (HAB_RECH_DATA); the organisation is taken and not used, as above.
+            s = Regex.Replace(s, @"\bf_wfp_VERTRAG_MENGEN_BEBUCHT\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", "(SELECT IFNULL(SUM(tsql_hab.MENGE), 0) FROM HAB_RECH_DATA tsql_hrd "
+                + "INNER JOIN HAB tsql_hab ON tsql_hab.ID = tsql_hrd.ID_HAB WHERE tsql_hrd.ID_VERTRAG_MENGEN = $1)", I);
             // The customer's function cust_f_wfp_TSP_TRANSPORTMITTEL_HOLZART_MENGE(wood kind, means of transport, contract, unit,
             // wood sort): what one load carries, from TSP_TRANSPORTMITTEL_HOLZART_MENGE (a row without wood kind, sort or unit
             // fits any); the contract is taken and not used.
@@ -627,15 +631,22 @@ namespace Microsoft.Data.SqlClient
                 while (depth > 0 && end < s.Length) { if (s[end] == '(') depth++; else if (s[end] == ')') depth--; end++; }
                 string body = s.Substring(m.Index + m.Length, end - 1 - m.Index - m.Length);
                 var alias = Regex.Match(s.Substring(end), @"^\s*(?:AS\s+)?(\w+)", I);
-                var q = Regex.Match(body, @"^\s*SELECT\s+(TOP\s+\d+\s+)?(.*?)\s+FROM\s+(.*)$", I | RegexOptions.Singleline);
+                // The list and FROM at the body's top level (a list item may hold a subquery with a FROM of its own, as STUFF((SELECT
+                // ... FROM ... FOR XML PATH('')), 1, 1, '') does; without a FROM the item is the subquery's whole value).
+                string flat = body, flatWas;
+                do { flatWas = flat; flat = Regex.Replace(flat, @"\([^()]*\)", p => new string(' ', p.Length)); } while (flat != flatWas);
+                var q = Regex.Match(flat, @"^\s*SELECT\s+(TOP\s+\d+\s+)?(.*?)(\s+FROM\s+(.*))?$", I | RegexOptions.Singleline);
+                string top = q.Groups[1].Value, list = body.Substring(q.Groups[2].Index, q.Groups[2].Length), rest = q.Groups[4].Success ? " FROM " + body.Substring(q.Groups[4].Index) : "";
+                var items = new List<string>();
+                for (int k = 0, at = 0; k <= list.Length; k++) if (k == list.Length || flat[q.Groups[2].Index + k] == ',') { items.Add(list.Substring(at, k - at)); at = k + 1; }
                 string a = alias.Groups[1].Value;
                 s = s.Substring(0, m.Index) + s.Substring(end + alias.Length);
                 s = Regex.Replace(s, @"\b" + a + @"\s*\.\s*(\w+)\b", c =>
                 {
-                    string col = c.Groups[1].Value, item = q.Groups[2].Value.Trim() == "*" ? col
-                        : Regex.Split(q.Groups[2].Value, @",(?![^()]*\))").Select(x => Regex.Match(x, @"^\s*(.*?)\s+AS\s+" + col + @"\s*$", I | RegexOptions.Singleline))
+                    string col = c.Groups[1].Value, item = list.Trim() == "*" ? col
+                        : items.Select(x => Regex.Match(x, @"^\s*(.*?)\s+AS\s+" + col + @"\s*$", I | RegexOptions.Singleline))
                             .First(x => x.Success).Groups[1].Value;
-                    return "(SELECT " + q.Groups[1].Value + item + " FROM " + q.Groups[3].Value + ")";
+                    return "(SELECT " + top + item + rest + ")";
                 }, I);
             }
             return s;

@@ -67,4 +67,30 @@ Public Class LogistikJobs3Tests
         Assert.Equal({"TA-001|25|1|1|2|1", "TA-002|15|1|1|2|1"}, t.Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub TransportPlan_FromACustomersContract_SavesAMonthsPlannedQuantity_OneAfterItsDeliveryRefused()
+        ACustomersContract()
+        Dim afterSave As Object = Nothing
+        OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
+            Sub(p)
+                ' March and April 2026, planned by month (a month's column SOLL_COL_5<year><month>).
+                CType(LogistikJobsTests.M(p, "beiVertragDatumVon"), DevExpress.XtraBars.BarEditItem).EditValue = #3/1/2026#
+                CType(LogistikJobsTests.M(p, "beiVertragDatumBis"), DevExpress.XtraBars.BarEditItem).EditValue = #4/30/2026#
+                CType(LogistikJobsTests.M(p, "bciMonat"), DevExpress.XtraBars.BarCheckItem).Checked = True
+                Dim gv = CType(LogistikJobsTests.M(p, "bgvPlan"), DevExpress.XtraGrid.Views.BandedGrid.BandedGridView)
+                Assert.Equal("K-1", gv.GetRowCellValue(0, "VERTRAG_NUMMER").ToString)
+                LogistikJobsTests.Click(p, "bbiBearbeiten")
+                ' 30 fm in March; 10 fm in April, after the contract's delivery ends (FE-LG-09): not taken.
+                gv.SetRowCellValue(0, "SOLL_COL_520263", 30)
+                gv.SetRowCellValue(0, "SOLL_COL_520264", 10)
+                LogistikJobsTests.Click(p, "bbiSpeichern")
+                afterSave = gv.GetRowCellValue(0, "SOLL_COL_520263")
+                Assert.Equal("", gv.GetRowCellValue(0, "SOLL_COL_520264").ToString)
+                Assert.Equal("", Messages())
+            End Sub)
+        Assert.Equal(30D, CDec(afterSave))
+        Dim r = DorlaVex.C_Data.Table("SELECT VP.ID_VERTRAG_MENGEN, VPM.ID_ACL, VPM.JAHR, VPM.MONAT, VPM.MENGE_SOLL, VK.PERIOD FROM VERTRAG_PLAN_MENGE VPM INNER JOIN VERTRAG_PLAN VP ON VP.ID = VPM.ID_VERTRAG_PLAN INNER JOIN VERTRAG_KOPF VK ON VK.ID = 1").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("1|1|2026|3|30|5", String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString))))
+    End Sub
+
 End Class
