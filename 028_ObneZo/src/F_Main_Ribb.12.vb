@@ -189,8 +189,12 @@ Partial Public Class F_Main_Ribb
 
                 Dim dt As DataTable
                 ' Only the first row's NAME goes into the captions, using BEZEICHNUNG_VERTRAG,
-                ' then LANG, then KURZ. With no rows, both buttons stay hidden from the reset,
-                ' even though they were enabled above.
+                ' then LANG, then KURZ. With no rows, both buttons stay hidden (the reset does not
+                ' reach the sub items, so they are hidden here), even though they were enabled above.
+                bbiTAAssistantAusRech.Visibility = BarItemVisibility.Never
+                bbiTAPlanAusRech.Visibility = BarItemVisibility.Never
+                bbiTAAssistantAusWB.Visibility = BarItemVisibility.Never
+                bbiTAPlanAusWB.Visibility = BarItemVisibility.Never
                 dt = C_Data.Table("SELECT ID, ISNULL(ISNULL(BEZEICHNUNG_VERTRAG,LANG),KURZ) as NAME  FROM T_KAT_ADRESS WHERE  IST_AUSGANGSRECHNUNG=1")
                 If dt.Rows.Count > 0 Then
                     bbiTAAssistantAusRech.Visibility = BarItemVisibility.Always
