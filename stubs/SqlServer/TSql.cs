@@ -67,6 +67,10 @@ namespace Microsoft.Data.SqlClient
             string s = Mask(sql ?? "", out var lits);
             s = Regex.Replace(s, @"\bDB_NAME\s*\(\s*\)", "'" + (catalog ?? "").Replace("'", "''") + "'", I);
             s = Regex.Replace(s, @"@@VERSION\b", "('Microsoft SQL Server stand-in on SQLite ' || sqlite_version())", I);
+            // sys.parameters p WHERE p.object_id = OBJECT_ID(proc) AND p.name = '@name': the kept procedure (dbo. dropped) whose text
+            // holds that parameter's name.
+            s = Regex.Replace(s, @"\bsys\s*\.\s*parameters\s+(\w+)\s+WHERE\s+\1\s*\.\s*object_id\s*=\s*OBJECT_ID\s*\(\s*([^()]+?)\s*\)\s+AND\s+\1\s*\.\s*name\s*=\s*([^\s()]+)",
+                "__procs $1 WHERE $1.name = replace($2, 'dbo.', '') AND instr($1.body, $3) > 0", I);
             s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);
             // INFORMATION_SCHEMA.COLUMNS: the columns of every table and view, from SQLite's table_info.
             s = Regex.Replace(s, @"\bINFORMATION_SCHEMA\s*\.\s*COLUMNS\b", "(SELECT m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, "

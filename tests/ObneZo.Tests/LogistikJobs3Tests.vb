@@ -93,4 +93,36 @@ Public Class LogistikJobs3Tests
         Assert.Equal("1|1|2026|3|30|5", String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString))))
     End Sub
 
+    <Fact>
+    Public Sub PlanAssistant_MakesTransportOrdersOfThePlannedLoads_RefusedWithNoLoadPlanned()
+        ACustomersContract()
+        OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
+            Sub(p)
+                ' No loads planned yet: nothing for the assistant (FE-GL-01).
+                LogistikJobsTests.Click(p, "bbiTAAssistent")
+                Assert.Contains("FE-GL-01", Messages())
+                ' Two loads of the lorry's 25 fm planned for the line.
+                Dim gv = CType(LogistikJobsTests.M(p, "bgvPlan"), DevExpress.XtraGrid.Views.BandedGrid.BandedGridView)
+                LogistikJobsTests.Click(p, "bbiBearbeiten")
+                gv.SetRowCellValue(0, "ANZAHL_TA", 2)
+                LogistikJobsTests.Click(p, "bbiSpeichern")
+                Dim failure As New List(Of Exception)
+                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
+                    Sub(a)
+                        Dim ta = CType(LogistikJobsTests.M(LogistikJobsTests.M(a, "ucTa"), "GridView"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        For i = 0 To ta.DataRowCount - 1
+                            ta.SetRowCellValue(i, "ID_ADR_KUNDE", 2)
+                        Next
+                        LogistikJobsTests.Click(a, "bbiSpeichern")
+                        Assert.False(a.Visible)
+                    End Sub, failure)
+                LogistikJobsTests.Click(p, "bbiTAAssistent")
+                tm.Dispose()
+                If failure.Count > 0 Then Throw failure(0)
+                Assert.Equal("", Messages())
+            End Sub)
+        Dim t = DorlaVex.C_Data.Table("SELECT NUMMER, MENGE, ID_VERTRAG_MENGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID").Rows.Cast(Of DataRow)
+        Assert.Equal({"TA-001|25|1|2", "TA-002|25|1|2"}, t.Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray())
+    End Sub
+
 End Class

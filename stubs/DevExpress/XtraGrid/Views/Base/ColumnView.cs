@@ -169,7 +169,20 @@ namespace DevExpress.XtraGrid.Views.Base
             var row = GetRow(rowHandle);
             if (row == null) return null;
             var pd = TypeDescriptor.GetProperties(row).Find(fieldName, true);
-            return pd == null ? null : pd.GetValue(row);
+            return pd == null ? UnboundValue(row, Columns.ColumnByFieldName(fieldName)) : pd.GetValue(row);
+        }
+        /// <summary>An unbound column's value: its UnboundExpression over the row's DataRow, as far as a DataColumn's expression
+        /// reads that language (e.g. "[A] * [B]", ISNULL, Iif); an expression it does not read gives no value, as before.</summary>
+        static object UnboundValue(object row, GridColumn column)
+        {
+            var dr = (row as DataRowView)?.Row;
+            if (dr == null || column == null || column.UnboundType == UnboundColumnType.Bound || string.IsNullOrEmpty(column.UnboundExpression)) return null;
+            var t = dr.Table.Clone();
+            try { t.Columns.Add("\u0001unbound", column.UnboundType == UnboundColumnType.Decimal ? typeof(decimal) : typeof(object), column.UnboundExpression); }
+            catch (Exception ex) when (ex is SyntaxErrorException || ex is EvaluateException) { return null; }
+            t.ImportRow(dr);
+            var v = t.Rows[0]["\u0001unbound"];
+            return v == DBNull.Value ? null : v;
         }
         /// <summary>The cell's text: the column's DisplayFormat, else (when that has no format) its ColumnEdit's display text.</summary>
         /// <summary>The display text of the cell in the column of that field name ("" when there is no such column).</summary>
