@@ -109,6 +109,9 @@ namespace Microsoft.Data.SqlClient
                 "(SELECT MAX(tsql_tm.MENGE) FROM TSP_TRANSPORTMITTEL_HOLZART_MENGE tsql_tm WHERE tsql_tm.ID_T_TRANSPORTMITTEL = " + m.Groups[2].Value
                 + " AND (tsql_tm.ID_T_HOLZART IS NULL OR tsql_tm.ID_T_HOLZART = " + m.Groups[1].Value + ") AND (tsql_tm.ID_T_ME IS NULL OR tsql_tm.ID_T_ME = "
                 + m.Groups[4].Value + ") AND (tsql_tm.ID_T_HOLZSORTE IS NULL OR tsql_tm.ID_T_HOLZSORTE = " + m.Groups[5].Value + "))", I);
+            // The customer's function cust_f_wfp_JALVEVIA_ELEMENT_ASSISTENT_SEL(row, kind): which assistant a planned row goes to
+            // ('DC' a delivery confirmation); no customer's rules here: no choice (NULL), the caller's own (a transport order).
+            s = Regex.Replace(s, @"\bcust_f_wfp_JALVEVIA_ELEMENT_ASSISTENT_SEL\s*\(\s*([^(),]+?)\s*,\s*([^(),]+?)\s*\)", "NULL", I);
             // SELECT ..., alias = CASE ... END: T-SQL's other way to name a selected column (only in a select list).
             s = Regex.Replace(s, @",\s*\[?(\w+)\]?\s*=\s*(CASE\b.*?\bEND)\b", m =>
                 Regex.Match(Regex.Replace(s.Substring(0, m.Index), @"\bCASE\b.*?\bEND\b", " ", I | RegexOptions.Singleline), @"\b(SELECT|SET|WHERE|ON|AND|OR|HAVING|BY)\b", I | RegexOptions.RightToLeft).Value.ToUpperInvariant() == "SELECT"

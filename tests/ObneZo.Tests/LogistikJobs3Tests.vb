@@ -94,12 +94,12 @@ Public Class LogistikJobs3Tests
     End Sub
 
     <Fact>
-    Public Sub PlanAssistant_MakesTransportOrdersOfThePlannedLoads_RefusedWithNoLoadPlanned()
+    Public Sub PlanAutoAssistant_MakesTransportOrdersOfThePlannedLoads_RefusedWithNoLoadPlanned()
         ACustomersContract()
         OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
             Sub(p)
                 ' No loads planned yet: nothing for the assistant (FE-GL-01).
-                LogistikJobsTests.Click(p, "bbiTAAssistent")
+                LogistikJobsTests.Click(p, "bbiAutoAssistent")
                 Assert.Contains("FE-GL-01", Messages())
                 ' Two loads of the lorry's 25 fm planned for the line.
                 Dim gv = CType(LogistikJobsTests.M(p, "bgvPlan"), DevExpress.XtraGrid.Views.BandedGrid.BandedGridView)
@@ -116,7 +116,7 @@ Public Class LogistikJobs3Tests
                         LogistikJobsTests.Click(a, "bbiSpeichern")
                         Assert.False(a.Visible)
                     End Sub, failure)
-                LogistikJobsTests.Click(p, "bbiTAAssistent")
+                LogistikJobsTests.Click(p, "bbiAutoAssistent")
                 tm.Dispose()
                 If failure.Count > 0 Then Throw failure(0)
                 Assert.Equal("", Messages())
