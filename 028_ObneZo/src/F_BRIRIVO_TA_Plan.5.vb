@@ -288,11 +288,11 @@ Partial Public Class F_BRIRIVO_TA_Plan
                                  " AND VPM.ID_ACL IS NOT NULL  AND " & GetWhereSQL)
         Dim vSelectedRows = vDtTemp.AsEnumerable()
         For Rowindex = 0 To pDtSourceByRef.Rows.Count - 1
-            ' Each grid row takes the stored quantities of its organisation. The key is rebuilt
+            ' Each grid row takes its line's stored quantities of its organisation. The key is rebuilt
             ' exactly as in Generate_LieferPlan.
             Dim vACL_ORG = CInt("0" & pDtSourceByRef.Rows(Rowindex)("ID_ACL_ORG"))
             Dim vVon_Nr = CInt(pDtSourceByRef.Rows(Rowindex)("ID"))
-            Dim mDtRows = (From dr In vSelectedRows.Select(Function(t) t) Where dr.Field(Of Integer)("ID_ACL") = vACL_ORG).ToList
+            Dim mDtRows = (From dr In vSelectedRows.Select(Function(t) t) Where dr.Field(Of Integer)("ID_ACL") = vACL_ORG AndAlso dr.Field(Of Integer)("ID_VERTRAG_MENGEN") = vVon_Nr).ToList
             If Not mDtRows Is Nothing Then
                 For k = 0 To mDtRows.Count - 1
                     Dim vKey = CInt("0" & mDtRows(k)("PERIOD") & IIf(IsDBNull(mDtRows(k)("JAHR")), 0, mDtRows(k)("JAHR")) & IIf(IsDBNull(mDtRows(k)("MONAT")), 0, mDtRows(k)("MONAT")))

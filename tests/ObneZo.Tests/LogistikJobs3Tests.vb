@@ -70,7 +70,10 @@ Public Class LogistikJobs3Tests
     <Fact>
     Public Sub TransportPlan_FromACustomersContract_SavesAMonthsPlannedQuantity_OneAfterItsDeliveryRefused()
         ACustomersContract()
+        ' A second line, 20 fm pine, left unplanned.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, ORDNUNG, BEZEICHNUNG, MENGE, ID_T_ME, SELEKTION_NG) VALUES (1, 2, N'Kiefer', 20, 1, N'57|8|KI')")
         Dim afterSave As Object = Nothing
+        Dim otherLine As Object = Nothing
         OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
             Sub(p)
                 ' March and April 2026, planned by month (a month's column SOLL_COL_5<year><month>).
@@ -85,10 +88,12 @@ Public Class LogistikJobs3Tests
                 gv.SetRowCellValue(0, "SOLL_COL_520264", 10)
                 LogistikJobsTests.Click(p, "bbiSpeichern")
                 afterSave = gv.GetRowCellValue(0, "SOLL_COL_520263")
+                otherLine = gv.GetRowCellValue(gv.LocateByValue("ID", 2), "SOLL_COL_520263")
                 Assert.Equal("", gv.GetRowCellValue(0, "SOLL_COL_520264").ToString)
                 Assert.Equal("", Messages())
             End Sub)
         Assert.Equal(30D, CDec(afterSave))
+        Assert.Equal("", otherLine.ToString)
         Dim r = DorlaVex.C_Data.Table("SELECT VP.ID_VERTRAG_MENGEN, VPM.ID_ACL, VPM.JAHR, VPM.MONAT, VPM.MENGE_SOLL, VK.PERIOD FROM VERTRAG_PLAN_MENGE VPM INNER JOIN VERTRAG_PLAN VP ON VP.ID = VPM.ID_VERTRAG_PLAN INNER JOIN VERTRAG_KOPF VK ON VK.ID = 1").Rows.Cast(Of DataRow).Single()
         Assert.Equal("1|1|2026|3|30|5", String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString))))
     End Sub
