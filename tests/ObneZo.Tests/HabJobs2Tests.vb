@@ -61,7 +61,7 @@ Public Class HabJobs2Tests
     End Sub
 
     ''' <summary>Notices 1-3 with an entry each (sold to the outgoing invoices' category), entry 2 invoiced; pStep runs on their serial change, all ticked, as the main window's item opens it.</summary>
-    Private Function OnSerialChange(ByVal pStep As Action(Of Global.ObneZo.F_BM_SerienAnderung)) As Exception
+    Friend Shared Function OnSerialChange(ByVal pStep As Action(Of Global.ObneZo.F_BM_SerienAnderung)) As Exception
         For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG, IST_RECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
                        "INSERT INTO ADR (KURZ, NAME, KURZBEZEICHNUNG, ORT, UNZULASSIG) VALUES (N'HN', N'Holz Nord', N'HN', N'Kiel', 0), (N'SS', N'Säge Süd', N'SS', N'Ulm', 0)",
                        "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)",
@@ -92,7 +92,7 @@ Public Class HabJobs2Tests
     End Function
 
     ''' <summary>A timer that finds pFind in the address search the program opens and chooses the address found.</summary>
-    Private Shared Function AddressChosen(ByVal pFind As String) As Timer
+    Friend Shared Function AddressChosen(ByVal pFind As String) As Timer
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim s = Application.OpenForms.OfType(Of CalneRio.F_Adresse_Suchen)().FirstOrDefault(Function(x) x.Visible)

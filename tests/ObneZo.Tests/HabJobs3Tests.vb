@@ -1,0 +1,54 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+Imports ObneZo.Tests.HabJobsTests
+Imports ObneZo.Tests.HabJobs2Tests
+
+''' <summary>
+''' Timber (issue 22, further): the forwarder's print of the notices' serial change, the pile map's export and text.
+''' </summary>
+Public Class HabJobs3Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-habjobs3-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_ForwardersPrint_WrittenAndStoredForEachNotice()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the report's data: this test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim shown As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim v = Application.OpenForms.OfType(Of CalneRio.F_ViewerPdf)().FirstOrDefault(Function(x) x.Visible)
+                               If v Is Nothing Then Exit Sub
+                               shown = True ' the printed PDF shown, closed
+                               v.Close()
+                           End Sub
+        t.Start()
+        ' The forwarder's print of the ticked notices, with the built-in report.
+        Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiDruckSpediteur").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.True(shown)
+        Assert.Equal("1 2 3", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_BM_KOPF FROM BM_KOPF_DOKUMENTE WHERE SPEDITEUR_DOKUMENT IS NOT NULL AND KUNDE_DOKUMENT IS NULL ORDER BY ID_BM_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Single(Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
+End Class
