@@ -216,7 +216,7 @@ Partial Public Class F_BM_Map
         Else
             For Each p As C_GmapPoint In lPoints
                 lGeo.Add(geoD.GetSQL_Geometry_Point(New GalleZa.GeoPoint(p.Latitude, p.Longtitude)))
-                lInfo.Add(p.Tooltip)
+                lInfo.Add(p.Name)
             Next
         End If
         Dim strTyp As String = If(geoTyp = "LINE", "LINESTRING", If(geoTyp = "TEXT", "TEXT", "POI"))

@@ -75,4 +75,32 @@ Public Class HabJobs3Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PileMap_Text_PlacedOnTheMap_StoredWithThePile()
+        ' In the drawing dialog the user clicks the map, types the text in the input box and saves.
+        Dim busy As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.AcceptButton IsNot Nothing AndAlso w.Controls.OfType(Of TextBox).Any())
+                               If box IsNot Nothing Then ' the text's input box
+                                   box.Controls.OfType(Of TextBox).First().Text = "Abfuhr über Weg 3"
+                                   box.AcceptButton.PerformClick()
+                                   Exit Sub
+                               End If
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
+                               If busy OrElse d Is Nothing OrElse Not d.Visible Then Exit Sub
+                               busy = True
+                               Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
+                               d.BeginInvoke(New Action(Sub() ' the click's input box waits outside this tick
+                                                            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2, map.Height \ 2, 0)})
+                                                            Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                                                        End Sub))
+                           End Sub
+        t.Start()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddText").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("1 TEXT Abfuhr über Weg 3", String.Join(" ", DorlaVex.C_Data.Table("SELECT POLTER_GEO.ID_POLTER, POLTER_GEO.TYP, POLTER_GEO.INFO FROM POLTER_GEO INNER JOIN GEO_POSITION ON GEO_POSITION.ID = POLTER_GEO.ID_GEO_POSITION WHERE GEO_POSITION.GEO IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
 End Class
