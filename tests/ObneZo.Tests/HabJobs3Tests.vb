@@ -103,4 +103,37 @@ Public Class HabJobs3Tests
         Assert.Equal("1 TEXT Abfuhr über Weg 3", String.Join(" ", DorlaVex.C_Data.Table("SELECT POLTER_GEO.ID_POLTER, POLTER_GEO.TYP, POLTER_GEO.INFO FROM POLTER_GEO INNER JOIN GEO_POSITION ON GEO_POSITION.ID = POLTER_GEO.ID_GEO_POSITION WHERE GEO_POSITION.GEO IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub NHEntries_BookedAnew_TheOldOneDeleted()
+        MasterRows()
+        ' Spruce books 10 % as NH spruce; the list holds a spruce entry of 20 fm (10 pieces) and an NH entry of an earlier booking.
+        For Each q In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'NF', N'NH Fichte')",
+                       "UPDATE T_HOLZART SET ID_T_HOLZART_NH = 2, NH_ANTEIL = 10 WHERE ID = 1",
+                       "INSERT INTO T_HOLZSORTE (KURZ, LANG, CALC_STKL, NH_HOLZ) VALUES (N'NH', N'NH-Holz', 0, 1)",
+                       "UPDATE T_HOLZSORTE SET NH_HOLZ = 0 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, STK, MENGE, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 10, 20, 20, 1), (1, N'2', 1, 1, 2, 2, 3, 5, 5, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; NH booking on its entries' page, the shares confirmed, the old NH entries deleted.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
+                           End Sub
+        t.Start()
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(xtc.SelectedTabPage.Controls(0), "bbiNHholzBuchen").PerformClick()
+            End Sub)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("Fertig!", Messages())
+        Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
+    End Sub
+
 End Class
