@@ -1,0 +1,139 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+Imports ObneZo.Tests.HabJobsTests
+Imports ObneZo.Tests.HabJobs2Tests
+
+''' <summary>
+''' Timber (issue 22, further): the forwarder's print of the notices' serial change, the pile map's export and text.
+''' </summary>
+Public Class HabJobs3Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("obnezo-habjobs3-")
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1 ' as the login sets them
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SerialChange_ForwardersPrint_WrittenAndStoredForEachNotice()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the report's data: this test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim shown As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim v = Application.OpenForms.OfType(Of CalneRio.F_ViewerPdf)().FirstOrDefault(Function(x) x.Visible)
+                               If v Is Nothing Then Exit Sub
+                               shown = True ' the printed PDF shown, closed
+                               v.Close()
+                           End Sub
+        t.Start()
+        ' The forwarder's print of the ticked notices, with the built-in report.
+        Dim failure = OnSerialChange(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiDruckSpediteur").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.True(shown)
+        Assert.Equal("1 2 3", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_BM_KOPF FROM BM_KOPF_DOKUMENTE WHERE SPEDITEUR_DOKUMENT IS NOT NULL AND KUNDE_DOKUMENT IS NULL ORDER BY ID_BM_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Single(Directory.GetFiles(_dir, "Export_*.pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub PileMap_Export_WritesTheMapToTheChosenFile()
+        ' The save dialog answered with a file in the test's folder (Mono's own Save button first checks its start folder, a Desktop folder this machine lacks).
+        Dim target As String = Path.Combine(_dir, "Polter Karte.png")
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Dim s = Field(Of Object)(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                               GetType(FileDialog).GetField("fileNames", flags).SetValue(s, New String() {target}) ' as its Save button leaves them
+                               GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(s, True)
+                               d.DialogResult = DialogResult.OK
+                           End Sub
+        t.Start()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiExportMap").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Contains("IN-GM-04", Messages())
+        Using img = Drawing.Image.FromFile(target)
+            Assert.True(img.Width > 0 AndAlso img.Height > 0)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PileMap_Text_PlacedOnTheMap_StoredWithThePile()
+        ' In the drawing dialog the user clicks the map, types the text in the input box and saves.
+        Dim busy As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.AcceptButton IsNot Nothing AndAlso w.Controls.OfType(Of TextBox).Any())
+                               If box IsNot Nothing Then ' the text's input box
+                                   box.Controls.OfType(Of TextBox).First().Text = "Abfuhr über Weg 3"
+                                   box.AcceptButton.PerformClick()
+                                   Exit Sub
+                               End If
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
+                               If busy OrElse d Is Nothing OrElse Not d.Visible Then Exit Sub
+                               busy = True
+                               Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
+                               d.BeginInvoke(New Action(Sub() ' the click's input box waits outside this tick
+                                                            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2, map.Height \ 2, 0)})
+                                                            Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                                                        End Sub))
+                           End Sub
+        t.Start()
+        Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiAddText").PerformClick())
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("1 TEXT Abfuhr über Weg 3", String.Join(" ", DorlaVex.C_Data.Table("SELECT POLTER_GEO.ID_POLTER, POLTER_GEO.TYP, POLTER_GEO.INFO FROM POLTER_GEO INNER JOIN GEO_POSITION ON GEO_POSITION.ID = POLTER_GEO.ID_GEO_POSITION WHERE GEO_POSITION.GEO IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub NHEntries_BookedAnew_TheOldOneDeleted()
+        MasterRows()
+        ' Spruce books 10 % as NH spruce; the list holds a spruce entry of 20 fm (10 pieces) and an NH entry of an earlier booking.
+        For Each q In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'NF', N'NH Fichte')",
+                       "UPDATE T_HOLZART SET ID_T_HOLZART_NH = 2, NH_ANTEIL = 10 WHERE ID = 1",
+                       "INSERT INTO T_HOLZSORTE (KURZ, LANG, CALC_STKL, NH_HOLZ) VALUES (N'NH', N'NH-Holz', 0, 1)",
+                       "UPDATE T_HOLZSORTE SET NH_HOLZ = 0 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, STK, MENGE, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 10, 20, 20, 1), (1, N'2', 1, 1, 2, 2, 3, 5, 5, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; NH booking on its entries' page, the shares confirmed, the old NH entries deleted.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
+                           End Sub
+        t.Start()
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(xtc.SelectedTabPage.Controls(0), "bbiNHholzBuchen").PerformClick()
+            End Sub)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("Fertig!", Messages())
+        Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
+    End Sub
+
+End Class
