@@ -1,9 +1,10 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests
@@ -148,5 +149,47 @@ Public Class SettingsJobs3Tests
         Assert.Equal("ucnDm", onEnter)
         Assert.Equal("20,0|", kept) ' the length kept (as the user's culture shows it), the diameter not
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CustomReport_ATemplateInTheTemplatesFolder_IsOfferedOnItsNodeAndPrintedOnTheSelectedAddress()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        ' The customer's own address sheet: the templates folder's ADR02_*.repx, a label captioned anew.
+        Dim before = LanviVo.C_SharedData.PathPrintTempLates
+        LanviVo.C_SharedData.PathPrintTempLates = Path.Combine(_dir, "templates")
+        Directory.CreateDirectory(LanviVo.C_SharedData.PathPrintTempLates)
+        File.WriteAllText(Path.Combine(LanviVo.C_SharedData.PathPrintTempLates, "ADR02_Kunde.repx"), "<?xml version=""1.0""?><Control Type=""R_Adr02"" Name=""R_Adr02""><Control Type=""XRLabel"" Name=""xrlNettoTage"" Text=""Zahlungsziel"" /></Control>")
+        Dim printed As String = "", menu As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed = String.Join(vbLf, p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Dim failures As List(Of String)
+        Try
+            failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR_KU")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.FocusedRowHandle = 0
+                                        gv.SelectRow(0)
+                                        Dim items = Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmDxReport").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).ToList()
+                                        menu = String.Join("|", items.Select(Function(i) i.Name))
+                                        preview.Start()
+                                        items.First(Function(i) i.Name = "ADR02_Kunde.repx").PerformClick()
+                                        Return New List(Of String)
+                                    End Function)
+        Finally
+            preview.Dispose()
+            LanviVo.C_SharedData.PathPrintTempLates = before
+        End Try
+        Assert.Empty(failures)
+        Assert.Equal("ADR02_Kunde.repx|ADR01", menu) ' in place of the program's own ADR02
+        Assert.Contains("Zahlungsziel", printed)
+        Assert.Contains("Müller", printed)
     End Sub
 End Class
