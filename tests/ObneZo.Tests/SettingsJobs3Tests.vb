@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests
@@ -191,5 +191,56 @@ Public Class SettingsJobs3Tests
         Assert.Equal("ADR02_Kunde.repx|ADR01", menu) ' in place of the program's own ADR02
         Assert.Contains("Zahlungsziel", printed)
         Assert.Contains("Müller", printed)
+    End Sub
+
+    <Fact>
+    Public Sub ReportConverter_AnOldTemplate_IsListedAndSavedInXmlWithItsBackup_WithoutTheReportProgramTheNodeRefuses()
+        ' The node starts the report program that the options name; there is none: refused.
+        Dim refused As String = ""
+        Dim failure = Answering(Sub(main)
+                                    Messages()
+                                    Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "REPORT_CONVERT_EXE", False)
+                                    refused = Messages()
+                                End Sub, Sub(d) d.Close())
+        If failure IsNot Nothing Then Throw New Exception("at the node", failure)
+        Assert.Contains("FE-GL-25", refused)
+        ' The program it starts (report type CONVERTOR) runs its converter: the template in code form is listed, opened and saved.
+        Dim before = LanviVo.C_SharedData.PathPrintTempLates
+        LanviVo.C_SharedData.PathPrintTempLates = Path.Combine(_dir, "templates")
+        Directory.CreateDirectory(LanviVo.C_SharedData.PathPrintTempLates)
+        Dim old = Path.Combine(LanviVo.C_SharedData.PathPrintTempLates, "HAB_ALT.repx")
+        File.WriteAllText(old, "namespace XtraReportSerialization { }")
+        Dim stage As String = "", listed As String = "", after As String = ""
+        Dim names = Function(d As Form) String.Join("|", CType(Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lcReports").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("FILE_NAME").ToString))
+        Try
+            failure = Answering(Sub(main)
+                                    Dim m As New ObneZo_Reports.F_ReportAuswahl
+                                    m.Run()
+                                    m.Dispose()
+                                End Sub,
+                                Sub(d)
+                                    If TypeOf d Is ObneZo_Reports.F_ReportAuswahl AndAlso stage = "" Then
+                                        listed = names(d)
+                                        Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lcReports").SelectedIndex = 0
+                                        stage = "design"
+                                        Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick())
+                                    ElseIf TypeOf d Is DevExpress.XtraReports.UserDesigner.XRDesignRibbonForm AndAlso stage = "design" Then
+                                        d.Controls.OfType(Of Button).First(Function(b) b.Text = "Speichern").PerformClick()
+                                        stage = "saved"
+                                        d.Close()
+                                    ElseIf TypeOf d Is ObneZo_Reports.F_ReportAuswahl AndAlso stage = "saved" Then
+                                        after = names(d) ' converted: no longer listed
+                                        stage = "done"
+                                        d.Close()
+                                    End If
+                                End Sub)
+        Finally
+            LanviVo.C_SharedData.PathPrintTempLates = before
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the converter, stage " & stage & "; messages: " & Messages(), failure)
+        Assert.Equal("HAB_ALT.repx", listed)
+        Assert.Equal("", after)
+        Assert.True(CylaRa.C_Reports.IsNewXmlTemplate(old))
+        Assert.Equal("namespace XtraReportSerialization { }", File.ReadAllText(Path.ChangeExtension(old, ".BAK")))
     End Sub
 End Class
