@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests
@@ -242,5 +242,50 @@ Public Class SettingsJobs3Tests
         Assert.Equal("", after)
         Assert.True(CylaRa.C_Reports.IsNewXmlTemplate(old))
         Assert.Equal("namespace XtraReportSerialization { }", File.ReadAllText(Path.ChangeExtension(old, ".BAK")))
+    End Sub
+
+    <Fact>
+    Public Sub InternetSettings_AProxySavedFromItsNode_IsTheStartsWebProxy_OneWithoutAddressRefused()
+        Dim refused As String = "", stage As String = "", saved As String = ""
+        Dim proxyBefore = Net.WebRequest.DefaultWebProxy
+        ' As the login sets them on an installation with a master password (the stored passwords; README).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        Try
+            Dim failure = Answering(
+                Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "INTERNET", False),
+                Sub(d)
+                    If Not TypeOf d Is CalneRio.F_A_Internet OrElse stage <> "" Then Exit Sub
+                    stage = "done"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
+                    Field(Of Object)(d, "uccProxy").ValueChecked = True
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' a proxy without its address
+                    refused = Messages()
+                    Field(Of Object)(d, "uctProxyUrl").Value = "proxy.forst.test"
+                    Field(Of Object)(d, "ucnProxyPort").Value = "3128"
+                    Field(Of Object)(d, "uctProxyUser").Value = "revier"
+                    ' A fresh installation knows no service addresses yet: both are given by hand.
+                    Field(Of Object)(d, "uctUriAdressApp").Value = "http://lizenz.forst.test/Service.svc"
+                    Field(Of Object)(d, "uctUriAdressNl").Value = "http://logistik.forst.test/Service.svc"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                    saved = Messages()
+                    If Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").Enabled Then Field(Of DevExpress.XtraBars.BarItem)(d, "bbiAbbrechen").PerformClick()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                End Sub)
+            If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+            Assert.Contains("FE-GL-49", refused)
+            Assert.Equal("", saved)
+            Assert.Equal("1 proxy.forst.test 3128 revier http://logistik.forst.test/Service.svc", String.Join(" ", LanviVo.C_Optionen.GetNumber("PROXY_USE"), LanviVo.C_Optionen.GetText("PROXY_URL"), LanviVo.C_Optionen.GetText("PROXY_PORT"), LanviVo.C_Optionen.GetText("PROXY_USERNAME"), LanviVo.C_Optionen.GetText("NETLOGISTIK_SERVICE_STRING")))
+            ' The next start sets the stored proxy as its web proxy (AppMgr after the login).
+            Net.WebRequest.DefaultWebProxy = Nothing
+            Assert.True(CalneRio.C_WebService.SetProxy())
+            Assert.Equal("http://proxy.forst.test:3128/", Net.WebRequest.DefaultWebProxy.GetProxy(New Uri("http://example.org/")).ToString())
+            Assert.Equal("revier", CType(Net.WebRequest.DefaultWebProxy.Credentials, Net.NetworkCredential).UserName)
+        Finally
+            LanviVo.C_SharedData.DPAPIEnabled = False
+            LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+            Net.WebRequest.DefaultWebProxy = proxyBefore
+        End Try
     End Sub
 End Class
