@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, combined models, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests
@@ -287,5 +287,57 @@ Public Class SettingsJobs3Tests
             LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
             Net.WebRequest.DefaultWebProxy = proxyBefore
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CombinedModel_OfTheNodesColumnAndSelectionModels_SavedAndChosenAgain_RefusedWithoutAColumnModel()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Orte', N'12', N'VIEW_ADR', 1, 0), (N'Bonner', N'12|1|Bonn', N'SEL_ADR', 1, 0)")
+        Dim refused As String = "", stage As String = "", chosen As String = "", rows As New List(Of Integer)
+        Dim user As New Timer With {.Interval = 250}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
+                                  If TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "" Then
+                                      stage = "name"
+                                      Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick())
+                                  ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                      Field(Of Control)(d, "txtEdit").Text = "Bonn kurz"
+                                      stage = "named"
+                                      Field(Of Button)(d, "bOK").PerformClick()
+                                  ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                                      stage = "saved"
+                                      Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                                  End If
+                              End Sub
+        Dim pick = Sub(f As Form, menu As String, caption As String) Field(Of DevExpress.XtraBars.BarSubItem)(f, menu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Caption = caption).Item.PerformClick()
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        Messages()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiKombiModel").PerformClick() ' no column model chosen yet
+                                        refused = Messages()
+                                        pick(f, "bsiModel_Spalten", "Orte")
+                                        pick(f, "bsiModel_Selektion", "Bonner")
+                                        rows.Add(gv.RowCount)
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiKombiModel").PerformClick()
+                                        user.Stop()
+                                        ' Back to the plain list, then the combined model chosen: both its models again.
+                                        Dim kombi = Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiKombiModell")
+                                        kombi.ItemLinks(0).Item.PerformClick()
+                                        Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Selektion").ItemLinks(0).Item.PerformClick()
+                                        rows.Add(gv.RowCount)
+                                        pick(f, "bsiKombiModell", "Bonn kurz")
+                                        rows.Add(gv.RowCount)
+                                        chosen = Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Spalten").Caption & "|" & Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Selektion").Caption
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        Assert.Empty(failures)
+        Assert.Contains("IN-GL-22", refused.ToUpperInvariant())
+        Assert.Equal("saved", stage)
+        Assert.Equal("Bonn kurz 1 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT NAME, ID_MODELS_VIEW, ID_MODELS_SEL FROM MODELS_KOMBI").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal({1, 2, 1}, rows.ToArray)
+        Assert.Equal("Orte|Bonner", chosen)
     End Sub
 End Class
