@@ -1,0 +1,343 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, combined models, opened as the main window opens them
+''' (user 1 of organisation 1) on a fresh stand-in database.
+''' </summary>
+Public Class SettingsJobs3Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-settings3-")
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Return HabJobsTests.Field(Of T)(o, n)
+    End Function
+
+    ''' <summary>pOpen runs in a main window as its node's action does; the topmost form shown meanwhile goes to pUser
+    ''' (a timer, as the user answers it; what opens a dialog is begun with BeginInvoke).</summary>
+    Private Shared Function Answering(ByVal pOpen As Action(Of Form), ByVal pUser As Action(Of Form)) As Exception
+        Dim failure As Exception = Nothing, busy As Boolean, started As Date = Now
+        Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+        Dim t As New Timer With {.Interval = 250}
+        AddHandler t.Tick, Sub()
+                               If busy Then Exit Sub
+                               busy = True
+                               Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x IsNot main AndAlso x.Visible)
+                               Try
+                                   If d IsNot Nothing AndAlso (failure IsNot Nothing OrElse (Now - started).TotalSeconds > 60) Then d.Close() Else If d IsNot Nothing Then pUser(d)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               busy = False
+                           End Sub
+        AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
+            Sub()
+                t.Start()
+                Try
+                    pOpen(main)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                End Try
+                t.Stop()
+                main.Close()
+            End Sub))
+        main.ShowDialog()
+        t.Dispose()
+        Return failure
+    End Function
+
+    Private Shared Sub Later(ByVal d As Form, ByVal pClick As Action)
+        d.BeginInvoke(pClick)
+    End Sub
+
+    ''' <summary>From the settings node pNode: the first capture type's fields pTags chosen in order and kept as the
+    ''' default model pName; Übernehmen before a model is chosen is refused. Returns the messages of that refusal.</summary>
+    Private Function SaveFieldModel(ByVal pNode As String, ByVal pTags As String(), ByVal pName As String) As String
+        Dim stage As String = "list", refused As String = ""
+        Dim failure = Answering(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, pNode, False),
+            Sub(d)
+                If TypeOf d Is Global.ObneZo.F_A_HAB_CursorsteuerungN OrElse TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
+                    If stage = "done" Then d.Close() : Exit Sub
+                    If stage <> "list" Then Exit Sub
+                    Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, If(TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder, "gvFolge", "gvCursor")).FocusedRowHandle = 0
+                    stage = "fields"
+                    If TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
+                        Later(d, Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbBearbeiten").PerformClick())
+                    Else
+                        Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick())
+                    End If
+                ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "fields" Then
+                    Dim all = Field(Of DevExpress.XtraNavBar.NavBarControl)(d, "nbcFields_Alle")
+                    For Each tag In pTags
+                        all.SelectedLink = all.Groups(0).ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink).First(Function(l) CStr(l.Item.Tag) = tag)
+                        Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbAppendSelected").PerformClick()
+                    Next
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' no model chosen yet: refused
+                    refused = Messages()
+                    stage = "model"
+                    Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiModelle").PerformClick())
+                ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
+                    stage = "name"
+                    Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick())
+                ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                    Field(Of Control)(d, "txtEdit").Text = pName
+                    stage = "named"
+                    Field(Of Button)(d, "bOK").PerformClick()
+                ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                    ' The new model's default box ticked, as the user clicks it.
+                    Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(d, "tlModel")
+                    tl.FocusedNode = tl.Nodes(tl.Nodes.Count - 1)
+                    tl.FocusedColumn = Field(Of DevExpress.XtraTreeList.Columns.TreeListColumn)(d, "tlcChkStandard")
+                    tl.ToggleCheckCell(tl.FocusedNode, tl.FocusedColumn)
+                    stage = "chosen"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "chosen" Then
+                    stage = "done"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                End If
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("at " & pNode & ", stage " & stage & "; messages: " & Messages(), failure)
+        Assert.Equal("done", stage)
+        Return refused
+    End Function
+
+    <Fact>
+    Public Sub CursorOrderAndFollowUpFields_SavedFromTheirNodes_TakeEffectInTheTimberEntry()
+        HabJobsTests.MasterRows()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET GLOBAL_MODEL = 1 WHERE ID = 1") ' the user may set a shared model as default
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim refused = SaveFieldModel("CURSORSTEUERUNG", {"ucnLaenge", "ucnDm"}, "Länge zuerst")
+        SaveFieldModel("FOLGEFELDER", {"ucnLaenge"}, "Länge bleibt")
+        Assert.Contains("IN-GL-22", refused.ToUpperInvariant())
+        Assert.Equal("CURSOR_HAB_1 ucnLaenge;ucnDm True|FOLGE_FELDER_HAB_1 ucnLaenge True", String.Join("|", DorlaVex.C_Data.Table("SELECT RELATION, MODEL, STANDART FROM MODELS ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2).ToString)))
+        ' A new timber list's entry: the cursor begins in the length, Enter goes on to the diameter; the next entry keeps the length.
+        Dim first As String = "", onEnter As String = "", kept As String = ""
+        Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim hds = Field(Of Control)(hab, "ucHDS")
+                Dim focused = Function() String.Join(",", {"uchErfassungsart", "ucnLaenge", "ucnDm"}.Where(Function(n) Field(Of Control)(hds, n).ContainsFocus))
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                first = focused()
+                HabJobsTests.Type(Field(Of Object)(hds, "uctLosKopf"), "L1")
+                HabJobsTests.Type(Field(Of Object)(hds, "uctPolter"), "P1")
+                Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
+                HabJobsTests.Type(Field(Of Object)(hds, "ucnLaenge"), "20")
+                Dim te = Field(Of Control)(Field(Of Control)(hds, "ucnLaenge"), "teValue")
+                GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(te, {New KeyEventArgs(Keys.Enter)})
+                onEnter = focused()
+                HabJobsTests.Type(Field(Of Object)(hds, "ucnDm"), "35")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                kept = Field(Of Object)(hds, "ucnLaenge").Value & "|" & Field(Of Object)(hds, "ucnDm").Value
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
+        Assert.Equal("ucnLaenge", first)
+        Assert.Equal("ucnDm", onEnter)
+        Assert.Equal("20,0|", kept) ' the length kept (as the user's culture shows it), the diameter not
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CustomReport_ATemplateInTheTemplatesFolder_IsOfferedOnItsNodeAndPrintedOnTheSelectedAddress()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        ' The customer's own address sheet: the templates folder's ADR02_*.repx, a label captioned anew.
+        Dim before = LanviVo.C_SharedData.PathPrintTempLates
+        LanviVo.C_SharedData.PathPrintTempLates = Path.Combine(_dir, "templates")
+        Directory.CreateDirectory(LanviVo.C_SharedData.PathPrintTempLates)
+        File.WriteAllText(Path.Combine(LanviVo.C_SharedData.PathPrintTempLates, "ADR02_Kunde.repx"), "<?xml version=""1.0""?><Control Type=""R_Adr02"" Name=""R_Adr02""><Control Type=""XRLabel"" Name=""xrlNettoTage"" Text=""Zahlungsziel"" /></Control>")
+        Dim printed As String = "", menu As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed = String.Join(vbLf, p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Dim failures As List(Of String)
+        Try
+            failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR_KU")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.FocusedRowHandle = 0
+                                        gv.SelectRow(0)
+                                        Dim items = Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmDxReport").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).ToList()
+                                        menu = String.Join("|", items.Select(Function(i) i.Name))
+                                        preview.Start()
+                                        items.First(Function(i) i.Name = "ADR02_Kunde.repx").PerformClick()
+                                        Return New List(Of String)
+                                    End Function)
+        Finally
+            preview.Dispose()
+            LanviVo.C_SharedData.PathPrintTempLates = before
+        End Try
+        Assert.Empty(failures)
+        Assert.Equal("ADR02_Kunde.repx|ADR01", menu) ' in place of the program's own ADR02
+        Assert.Contains("Zahlungsziel", printed)
+        Assert.Contains("Müller", printed)
+    End Sub
+
+    <Fact>
+    Public Sub ReportConverter_AnOldTemplate_IsListedAndSavedInXmlWithItsBackup_WithoutTheReportProgramTheNodeRefuses()
+        ' The node starts the report program that the options name; there is none: refused.
+        Dim refused As String = ""
+        Dim failure = Answering(Sub(main)
+                                    Messages()
+                                    Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "REPORT_CONVERT_EXE", False)
+                                    refused = Messages()
+                                End Sub, Sub(d) d.Close())
+        If failure IsNot Nothing Then Throw New Exception("at the node", failure)
+        Assert.Contains("FE-GL-25", refused)
+        ' The program it starts (report type CONVERTOR) runs its converter: the template in code form is listed, opened and saved.
+        Dim before = LanviVo.C_SharedData.PathPrintTempLates
+        LanviVo.C_SharedData.PathPrintTempLates = Path.Combine(_dir, "templates")
+        Directory.CreateDirectory(LanviVo.C_SharedData.PathPrintTempLates)
+        Dim old = Path.Combine(LanviVo.C_SharedData.PathPrintTempLates, "HAB_ALT.repx")
+        File.WriteAllText(old, "namespace XtraReportSerialization { }")
+        Dim stage As String = "", listed As String = "", after As String = ""
+        Dim names = Function(d As Form) String.Join("|", CType(Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lcReports").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("FILE_NAME").ToString))
+        Try
+            failure = Answering(Sub(main)
+                                    Dim m As New ObneZo_Reports.F_ReportAuswahl
+                                    m.Run()
+                                    m.Dispose()
+                                End Sub,
+                                Sub(d)
+                                    If TypeOf d Is ObneZo_Reports.F_ReportAuswahl AndAlso stage = "" Then
+                                        listed = names(d)
+                                        Field(Of DevExpress.XtraEditors.ListBoxControl)(d, "lcReports").SelectedIndex = 0
+                                        stage = "design"
+                                        Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick())
+                                    ElseIf TypeOf d Is DevExpress.XtraReports.UserDesigner.XRDesignRibbonForm AndAlso stage = "design" Then
+                                        d.Controls.OfType(Of Button).First(Function(b) b.Text = "Speichern").PerformClick()
+                                        stage = "saved"
+                                        d.Close()
+                                    ElseIf TypeOf d Is ObneZo_Reports.F_ReportAuswahl AndAlso stage = "saved" Then
+                                        after = names(d) ' converted: no longer listed
+                                        stage = "done"
+                                        d.Close()
+                                    End If
+                                End Sub)
+        Finally
+            LanviVo.C_SharedData.PathPrintTempLates = before
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the converter, stage " & stage & "; messages: " & Messages(), failure)
+        Assert.Equal("HAB_ALT.repx", listed)
+        Assert.Equal("", after)
+        Assert.True(CylaRa.C_Reports.IsNewXmlTemplate(old))
+        Assert.Equal("namespace XtraReportSerialization { }", File.ReadAllText(Path.ChangeExtension(old, ".BAK")))
+    End Sub
+
+    <Fact>
+    Public Sub InternetSettings_AProxySavedFromItsNode_IsTheStartsWebProxy_OneWithoutAddressRefused()
+        Dim refused As String = "", stage As String = "", saved As String = ""
+        Dim proxyBefore = Net.WebRequest.DefaultWebProxy
+        ' As the login sets them on an installation with a master password (the stored passwords; README).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        Try
+            Dim failure = Answering(
+                Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "INTERNET", False),
+                Sub(d)
+                    If Not TypeOf d Is CalneRio.F_A_Internet OrElse stage <> "" Then Exit Sub
+                    stage = "done"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
+                    Field(Of Object)(d, "uccProxy").ValueChecked = True
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' a proxy without its address
+                    refused = Messages()
+                    Field(Of Object)(d, "uctProxyUrl").Value = "proxy.forst.test"
+                    Field(Of Object)(d, "ucnProxyPort").Value = "3128"
+                    Field(Of Object)(d, "uctProxyUser").Value = "revier"
+                    ' A fresh installation knows no service addresses yet: both are given by hand.
+                    Field(Of Object)(d, "uctUriAdressApp").Value = "http://lizenz.forst.test/Service.svc"
+                    Field(Of Object)(d, "uctUriAdressNl").Value = "http://logistik.forst.test/Service.svc"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                    saved = Messages()
+                    If Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").Enabled Then Field(Of DevExpress.XtraBars.BarItem)(d, "bbiAbbrechen").PerformClick()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                End Sub)
+            If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+            Assert.Contains("FE-GL-49", refused)
+            Assert.Equal("", saved)
+            Assert.Equal("1 proxy.forst.test 3128 revier http://logistik.forst.test/Service.svc", String.Join(" ", LanviVo.C_Optionen.GetNumber("PROXY_USE"), LanviVo.C_Optionen.GetText("PROXY_URL"), LanviVo.C_Optionen.GetText("PROXY_PORT"), LanviVo.C_Optionen.GetText("PROXY_USERNAME"), LanviVo.C_Optionen.GetText("NETLOGISTIK_SERVICE_STRING")))
+            ' The next start sets the stored proxy as its web proxy (AppMgr after the login).
+            Net.WebRequest.DefaultWebProxy = Nothing
+            Assert.True(CalneRio.C_WebService.SetProxy())
+            Assert.Equal("http://proxy.forst.test:3128/", Net.WebRequest.DefaultWebProxy.GetProxy(New Uri("http://example.org/")).ToString())
+            Assert.Equal("revier", CType(Net.WebRequest.DefaultWebProxy.Credentials, Net.NetworkCredential).UserName)
+        Finally
+            LanviVo.C_SharedData.DPAPIEnabled = False
+            LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+            Net.WebRequest.DefaultWebProxy = proxyBefore
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CombinedModel_OfTheNodesColumnAndSelectionModels_SavedAndChosenAgain_RefusedWithoutAColumnModel()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Orte', N'12', N'VIEW_ADR', 1, 0), (N'Bonner', N'12|1|Bonn', N'SEL_ADR', 1, 0)")
+        Dim refused As String = "", stage As String = "", chosen As String = "", rows As New List(Of Integer)
+        Dim user As New Timer With {.Interval = 250}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)
+                                  If TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "" Then
+                                      stage = "name"
+                                      Later(d, Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick())
+                                  ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                      Field(Of Control)(d, "txtEdit").Text = "Bonn kurz"
+                                      stage = "named"
+                                      Field(Of Button)(d, "bOK").PerformClick()
+                                  ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                                      stage = "saved"
+                                      Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                                  End If
+                              End Sub
+        Dim pick = Sub(f As Form, menu As String, caption As String) Field(Of DevExpress.XtraBars.BarSubItem)(f, menu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Caption = caption).Item.PerformClick()
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        Messages()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiKombiModel").PerformClick() ' no column model chosen yet
+                                        refused = Messages()
+                                        pick(f, "bsiModel_Spalten", "Orte")
+                                        pick(f, "bsiModel_Selektion", "Bonner")
+                                        rows.Add(gv.RowCount)
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiKombiModel").PerformClick()
+                                        user.Stop()
+                                        ' Back to the plain list, then the combined model chosen: both its models again.
+                                        Dim kombi = Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiKombiModell")
+                                        kombi.ItemLinks(0).Item.PerformClick()
+                                        Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Selektion").ItemLinks(0).Item.PerformClick()
+                                        rows.Add(gv.RowCount)
+                                        pick(f, "bsiKombiModell", "Bonn kurz")
+                                        rows.Add(gv.RowCount)
+                                        chosen = Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Spalten").Caption & "|" & Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Selektion").Caption
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        Assert.Empty(failures)
+        Assert.Contains("IN-GL-22", refused.ToUpperInvariant())
+        Assert.Equal("saved", stage)
+        Assert.Equal("Bonn kurz 1 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT NAME, ID_MODELS_VIEW, ID_MODELS_SEL FROM MODELS_KOMBI").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal({1, 2, 1}, rows.ToArray)
+        Assert.Equal("Orte|Bonner", chosen)
+    End Sub
+End Class
