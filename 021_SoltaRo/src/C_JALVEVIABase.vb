@@ -705,7 +705,7 @@ Public MustInherit Class C_JALVEVIABase
                                               DALLogistik.C_Data.ParBindNVarCh("MAIL_SUBJECT", -1, strSubject, True),
                                               DALLogistik.C_Data.ParBindNVarCh("MAIL_DATE", -1, If(strDatum = "", Date.Now.ToString("dd.MM.yyyy HH:mm:ss"), strDatum), True)
                                              }
-                retID = DALLogistik.C_Data.Table(strInsert, pars).Rows(0).Item(0)
+                retID = DALLogistik.C_Data.Table(strInsert, pars, False).Rows(0).Item(0)
 
             Catch ex As Exception
                 StrErrMessage = "Fehler In [InsertIntoJalveviaMAIL]" & vbNewLine & ex.Message & vbNewLine & vbNewLine & ex.ToString
@@ -730,14 +730,14 @@ Public MustInherit Class C_JALVEVIABase
         Select Case JalveviaTyp
             Case JalveviaType.Transport
                 With DALLogistik.C_Data.Table("SELECT  NUMMER FROM TRANSPORTAUFTRAG WHERE ID=@ID ",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)}, False)
                     If .Rows.Count > 0 Then
                         strName = .Rows(0).Item("NUMMER").ToString
                     End If
                 End With
             Case JalveviaType.Anlieferung
                 With DALLogistik.C_Data.Table("SELECT  NUMMER FROM ANLIEFERBESTAETIGUNG WHERE ID=@ID ",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)}, False)
                     If .Rows.Count > 0 Then
                         strName = .Rows(0).Item("NUMMER").ToString
                     End If
@@ -746,21 +746,21 @@ Public MustInherit Class C_JALVEVIABase
             ' holds in GetKopfIDByGUID, GetSended, SetSended and GetReportTemplate.
             Case JalveviaType.Lieferschein, JalveviaType.Lieferantenleiferschien
                 With DALLogistik.C_Data.Table("SELECT  NUMMER FROM LIEFERSCHEIN WHERE ID=@ID ",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)}, False)
                     If .Rows.Count > 0 Then
                         strName = .Rows(0).Item("NUMMER").ToString
                     End If
                 End With
             Case JalveviaType.Bereitstellungsmeldung
                 With DALLogistik.C_Data.Table("SELECT  NUMMER FROM BEREITSMELDUNG WHERE ID=@ID ",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)}, False)
                     If .Rows.Count > 0 Then
                         strName = .Rows(0).Item("NUMMER").ToString
                     End If
                 End With
             Case JalveviaType.Annahmeschein
                 With DALLogistik.C_Data.Table("SELECT  NUMMER FROM ANNAHMESCHEIN WHERE ID=@ID ",
-                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)})
+                                              New SqlParameter() {DALLogistik.C_Data.ParBindInt32("ID", pId_Kopf)}, False)
                     If .Rows.Count > 0 Then
                         strName = .Rows(0).Item("NUMMER").ToString
                     End If

@@ -57,7 +57,7 @@ Public Class LogistikMailTests
     Public Sub WoodReadyNotice_Mailed_ThroughTheLogisticsAccount()
         Using smtp As New SmtpReceiver
             Dim shown = MailNotice(smtp.Port)
-            Assert.True(shown.Contains("IN-EM-01"), shown & DorlaVex.C_Data.Table("SELECT FEHLER FROM JALVEVIA_MAIL_QUEUE").Rows(0)(0).ToString)
+            Assert.True(shown.Contains("IN-EM-01"), shown & " " & DorlaVex.C_Data.Table("SELECT FEHLER FROM JALVEVIA_MAIL_QUEUE").Rows(0)(0).ToString)
             Dim m = smtp.Mails.Single()
             Assert.Equal("saege@holz.example", m.Key)
             Assert.Contains("BM-001", m.Value)
