@@ -301,8 +301,8 @@ Public Class FbwJobsMainWindowTests
     <Fact>
     Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID()
         EudrStatement()
-        For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, HS_HEADING, BESCHREIBUNG, NETTOGEWICHT) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
-                       "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME_TRIVIAL, NAME_WISSENSCHAFTLICH) VALUES (1, N'Fichte', N'Picea abies')",
+        For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, NHM_NUMMER, BESCHREIBUNG, MASSE_KG) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
+                       "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME, NAME_LATEIN) VALUES (1, N'Fichte', N'Picea abies')",
                        "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)",
                        "INSERT INTO GEO_POSITION (GEO) VALUES (geometry::STGeomFromText('POINT(11.5 48.1)', 4326))",
                        "INSERT INTO EUDR_PRODUKT_PRODUZENT_GEOOBJEKT (ID_EUDR_PRODUZENT, ID_GEO_POSITION) VALUES (1, 1)"}

@@ -7,6 +7,8 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemButtonEdit : RepositoryItemTextEdit
     {
         public DevExpress.XtraEditors.Controls.EditorButtonCollection Buttons { get; } = new DevExpress.XtraEditors.Controls.EditorButtonCollection();
+        /// <summary>A new button editor's settings hold one button (the kinds derived from it bring their own).</summary>
+        public RepositoryItemButtonEdit() { if (GetType() == typeof(RepositoryItemButtonEdit)) Buttons.Add(new DevExpress.XtraEditors.Controls.EditorButton()); }
         public TextEditStyles TextEditStyle { get; set; }
         public BorderStyles ButtonsStyle { get; set; }
         public event ButtonPressedEventHandler ButtonClick;

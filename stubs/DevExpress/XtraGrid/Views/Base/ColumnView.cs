@@ -150,7 +150,14 @@ namespace DevExpress.XtraGrid.Views.Base
         public void MoveFirst() { if (RowCount > 0) FocusedRowHandle = 0; }
         public void MoveLast() { FocusedRowHandle = RowCount - 1; }
         public bool IsNewItemRow(int rowHandle) { return rowHandle == DevExpress.XtraGrid.GridControl.NewItemRowHandle; }
-        public bool UpdateCurrentRow() { return !IsValidRowHandle(FocusedRowHandle) || ValidateRowData(FocusedRowHandle); }
+        /// <summary>Validates the focused row and, when valid, posts it to the data source (a new DataRowView is added).</summary>
+        public bool UpdateCurrentRow()
+        {
+            if (!IsValidRowHandle(FocusedRowHandle)) return true;
+            if (!ValidateRowData(FocusedRowHandle)) return false;
+            (GetRow(FocusedRowHandle) as System.ComponentModel.IEditableObject)?.EndEdit();
+            return true;
+        }
         /// <summary>Removes the row from the DataSource's list (a DataRowView is deleted).</summary>
         public void DeleteRow(int rowHandle)
         {
@@ -239,12 +246,16 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler RowCountChanged;
         protected internal override void OnDataSourceChanged() { base.OnDataSourceChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty); }
         public event ValidateRowEventHandler ValidateRow;
+        bool validatingRow;
         public event InvalidRowExceptionEventHandler InvalidRowException;
         /// <summary>Raises ValidateRow for a row, then InvalidRowException when a handler found it invalid; true when valid.</summary>
         public bool ValidateRowData(int rowHandle)
         {
+            // A handler that posts the row it validates (UpdateCurrentRow) does not validate it again.
+            if (validatingRow) return true;
             var e = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
-            ValidateRow?.Invoke(this, e);
+            validatingRow = true;
+            try { ValidateRow?.Invoke(this, e); } finally { validatingRow = false; }
             if (!e.Valid) InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(rowHandle, e.Row, e.ErrorText));
             else RowUpdated?.Invoke(this, new RowObjectEventArgs(rowHandle, e.Row));
             return e.Valid;

@@ -1,0 +1,165 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25, forest planning (P10, P3): the EUDR statement form and the measures' other pages, opened as the main window
+''' opens them, on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class FbwJobs2Tests
+    Inherits FreshDatabaseTest
+
+    Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
+
+    Public Sub New()
+        MyBase.New("fbw-jobs2-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr
+        WfpLocCore.C_Loc.SetLanguage("DE")
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        LanviVo.C_SharedData.IniFilePath = Path.Combine(_dir, "ObneZo_ini.xml")
+        File.WriteAllText(LanviVo.C_SharedData.IniFilePath, "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings></configuration>")
+        CyvaTra.C_XML.IniXmlConfigOpen(LanviVo.C_SharedData.IniFilePath)
+    End Sub
+
+    Public Overrides Sub Dispose()
+        LanviVo.C_SharedData.IniFilePath = _iniBefore
+        MyBase.Dispose()
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>Once a form of type T shows (opened by what runs next), pSteps runs on it and it is closed; the function returned
+    ''' gives what failed. pEndLoop: the loop that shows it is the test's own.</summary>
+    Private Function WhenShown(Of T As Form)(pSteps As Action(Of T), Optional pEndLoop As Func(Of Boolean) = Nothing) As Func(Of Exception)
+        Dim failure As Exception = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                   If f Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   Try
+                                       pSteps(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   Try
+                                       f.Close()
+                                   Catch ex As Exception
+                                       If failure Is Nothing Then failure = ex
+                                   End Try
+                                   If f.Visible Then f.Dispose()
+                                   If pEndLoop IsNot Nothing AndAlso pEndLoop() Then Application.ExitThread()
+                               End Sub
+        timer.Start()
+        Return Function()
+                   timer.Dispose()
+                   Return failure
+               End Function
+    End Function
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        ' The statement's page of timber entries shows the project's own box "Fehler in Datasource [HAB]" (the HAB list has no
+        ' column 391 to join HAB_EUDR_KOPF); it is answered with OK as a user does. Any other such box fails the test.
+        Dim boxes As New List(Of String)
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub()
+                                 For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
+                                     boxes.Add(M(b, "LabelControl1").Text)
+                                     b.Close()
+                                 Next
+                             End Sub
+        box.Start()
+        Dim returned As Boolean
+        Dim failed = WhenShown(pSteps, Function() returned)
+        Try
+            pOpen()
+        Catch ex As Exception
+            failed()
+            Throw New Exception("opening; messages: " & Messages(), ex)
+        End Try
+        returned = True
+        If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
+        box.Dispose()
+        Dim failure = failed()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.All(boxes, Sub(x) Assert.StartsWith("Fehler in Datasource [HAB]", x))
+    End Sub
+
+    ''' <summary>The EUDR node's Neu: the statement's own (not a represented operator's) picked in F_EUDR_Neu, then the new
+    ''' statement's F_EUDR, in edit mode.</summary>
+    Private Sub InNewStatement(pSteps As Action(Of CalneRio.F_EUDR))
+        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')")
+        Dim neu As Func(Of Exception) = Nothing
+        InForm(Of CalneRio.F_EUDR)(Sub()
+                                       neu = WhenShown(Of CalneRio.F_EUDR_Neu)(
+                                           Sub(n)
+                                               CType(M(n, "tiSelbst"), DevExpress.XtraEditors.TileItem).PerformItemClick()
+                                               CType(M(M(n, "nbNext"), "Button"), Button).PerformClick()
+                                           End Sub)
+                                       Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "EUDR", 0)
+                                   End Sub, pSteps)
+        If neu() IsNot Nothing Then Throw neu()
+    End Sub
+
+    ''' <summary>A product row typed into the statement's products' grid.</summary>
+    Private Shared Sub NewProduct(k As Object, pNhm As String, pText As String, pKg As Object)
+        Dim gv = CType(M(k, "gvProdukt"), DevExpress.XtraGrid.Views.Grid.GridView)
+        gv.AddNewRow()
+        gv.SetRowCellValue(gv.FocusedRowHandle, "NHM_NUMMER", pNhm)
+        gv.SetRowCellValue(gv.FocusedRowHandle, "BESCHREIBUNG", pText)
+        gv.SetRowCellValue(gv.FocusedRowHandle, "MASSE_KG", pKg)
+    End Sub
+
+    <Fact>
+    Public Sub F_EUDR_NewStatementWithAProduct_Saved_OpenedAgain_Changed()
+        InNewStatement(Sub(f)
+                           Dim k = M(f, "ucEudrKopf")
+                           M(k, "uctName").Value = "EUDR-2026-1"
+                           NewProduct(k, "4403", "Fichte Stammholz", 25000D)
+                           Click(f, "bbiSpeichern")
+                           Assert.False(CType(M(f, "bbiSpeichern"), DevExpress.XtraBars.BarItem).Enabled, Messages())
+                       End Sub)
+        InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
+                                   Sub(f)
+                                       Dim k = M(f, "ucEudrKopf")
+                                       Assert.Equal("EUDR-2026-1", M(k, "uctName").Value)
+                                       Click(f, "bbiBearbeiten")
+                                       M(k, "gvProdukt").SetRowCellValue(0, "MASSE_KG", 24000D)
+                                       Click(f, "bbiSpeichern")
+                                   End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT K.NAME, T.WERT, P.NHM_NUMMER, P.BESCHREIBUNG, P.MASSE_KG FROM EUDR_KOPF K INNER JOIN T_OPERATOR_TYPE T ON T.ID = K.ID_T_OPERATOR_TYPE INNER JOIN EUDR_PRODUKT P ON P.ID_EUDR_KOPF = K.ID")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("EUDR-2026-1|OPERATOR|4403|Fichte Stammholz|24000", String.Join("|", r.Rows(0)(0), r.Rows(0)(1), r.Rows(0)(2), r.Rows(0)(3), CDec(r.Rows(0)(4)).ToString("0")))
+    End Sub
+
+    <Fact>
+    Public Sub F_EUDR_ProductWithoutItsMass_IsRefused()
+        InNewStatement(Sub(f)
+                           NewProduct(M(f, "ucEudrKopf"), "4403", "Fichte Stammholz", DBNull.Value)
+                           Click(f, "bbiSpeichern")
+                           Assert.Contains("FE-GL-35", Messages())
+                           Assert.True(CType(M(f, "bbiSpeichern"), DevExpress.XtraBars.BarItem).Enabled)
+                           Click(f, "bbiAbbrechen")
+                       End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM EUDR_PRODUKT").Rows.Count)
+    End Sub
+
+End Class
