@@ -162,4 +162,20 @@ Public Class FbwJobs2Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM EUDR_PRODUKT").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_PlanPage_CarePlanSaved()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'JP', N'Jungbestandspflege', 0, 1, 0, 0, 0)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'PF-Nord', 1, 1, 1, GETDATE())")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_PFLEGE", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpPlan")
+                                                      Click(f, "bbiBearbeiten")
+                                                      M(CType(M(f, "xtpPlan"), Control).Controls(0), "uctPflegeArt").Value = "Freischneiden"
+                                                      Click(f, "bbiSpeichern")
+                                                  End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, ART FROM OBRINO_PLAN_PFLEGE")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("1|Freischneiden", String.Join("|", r.Rows(0).ItemArray))
+    End Sub
+
 End Class
