@@ -124,9 +124,9 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
             // INSERT INTO t (cols) ( SELECT ... ): the rows of a select in parentheses (F_Scheduler's links of an appointment).
             s = Regex.Replace(s, @"^(\s*INSERT\s+INTO\s+[\w.""]+\s*\([^()]*\)\s*)\(\s*(SELECT\b.*)\)\s*;?\s*$", "$1$2", I | RegexOptions.Singleline);
-            // INSERT ... VALUES (...) INSERT INTO ... (or SELECT ...): two statements on one line (a drawn map object's position and
-            // its link row; a waybill's leg and its new ID).
-            s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b|SELECT\b)", "$1; $2", I);
+            // INSERT ... VALUES (...) INSERT INTO ... (or SELECT ..., UPDATE ...): two statements on one line (a drawn map object's
+            // position and its link row; a waybill's leg and its new ID; a storage place's position and its link).
+            s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b|SELECT\b|UPDATE\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which

@@ -15,7 +15,7 @@ Public Class AdrJobs3Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1)")
     End Sub
 
-    Private Shared Function Field(Of T)(o As Object, n As String) As T
+    Friend Shared Function Field(Of T)(o As Object, n As String) As T
         Dim ty = o.GetType()
         Do
             Dim p = ty.GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
@@ -26,7 +26,7 @@ Public Class AdrJobs3Tests
         Loop
     End Function
 
-    Private Shared Sub Click(o As Object, n As String)
+    Friend Shared Sub Click(o As Object, n As String)
         Field(Of DevExpress.XtraBars.BarButtonItem)(o, n).PerformClick()
     End Sub
 
@@ -75,7 +75,7 @@ Public Class AdrJobs3Tests
 
     ''' <summary>Runs pOpen; each step runs once on the first shown form of its type, in their order (a step may open the
     ''' next step's dialog).</summary>
-    Private Shared Sub WithSteps(ByVal pOpen As Action, ParamArray pSteps() As Tuple(Of Type, Action(Of Form)))
+    Friend Shared Sub WithSteps(ByVal pOpen As Action, ParamArray pSteps() As Tuple(Of Type, Action(Of Form)))
         Dim failure As Exception = Nothing, done As Integer = 0
         ' A timer a step: a step's modal dialog runs its own loop, where the next step's timer ticks.
         Dim timers = pSteps.Select(Function(s, n)
@@ -101,7 +101,7 @@ Public Class AdrJobs3Tests
         Assert.True(done = pSteps.Length, "steps run: " & done)
     End Sub
 
-    Private Shared Function StepOn(Of T As Form)(ByVal pAct As Action(Of T)) As Tuple(Of Type, Action(Of Form))
+    Friend Shared Function StepOn(Of T As Form)(ByVal pAct As Action(Of T)) As Tuple(Of Type, Action(Of Form))
         Return Tuple.Create(GetType(T), New Action(Of Form)(Sub(w) pAct(DirectCast(w, T))))
     End Function
 

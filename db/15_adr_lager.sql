@@ -1,0 +1,18 @@
+-- What issue 21's storage places tab of an address (017 ucAdrTabLagerplatz, C_Adr.RunAdrFormTab "Lager") writes that
+-- no earlier file makes (its address, place and position columns are in 15_adr_jobs.sql): the place's country, its
+-- state of use and who changed it when (the tab's save writes them after wfp_ADR_LAGER_INS).
+ALTER TABLE ADR_LAGERPLATZ ADD ID_T_NATIONEN INT NULL
+GO
+ALTER TABLE ADR_LAGERPLATZ ADD UNZULASSIG BIT NOT NULL DEFAULT 0
+GO
+ALTER TABLE ADR_LAGERPLATZ ADD ID_USERS INT NULL
+GO
+ALTER TABLE ADR_LAGERPLATZ ADD ID_USERS_ANDERUNG INT NULL
+GO
+ALTER TABLE ADR_LAGERPLATZ ADD DATUM DATETIME NULL
+GO
+ALTER TABLE ADR_LAGERPLATZ ADD DATUM_ANDERUNG DATETIME NULL
+GO
+-- The SRID that positions are stored in (the tab writes and reads its place's position in it): WGS84.
+INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'STANDART_SRID', 4326)
+GO

@@ -1,0 +1,3 @@
+-- wfp_ADR_LAGER_DEL @ID, @ID_USERS: deletes a storage place with its position (the storage places tab).
+DELETE FROM GEO_POSITION WHERE ID IN (SELECT ID_GEO_POSITION FROM ADR_LAGERPLATZ WHERE ID = @ID);
+DELETE FROM ADR_LAGERPLATZ WHERE ID = @ID;

@@ -1,0 +1,82 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Address tabs (issue 21) as the main window's tab items open them (C_Adr.RunAdrFormTab), behind the licence check as
+''' the main window is opened, on a fresh stand-in database.
+''' </summary>
+Public Class AdrJobs4Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-adrjobs4-")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, STANDART, UNZULASSIG) VALUES ('D', 'Deutschland', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', N'Anna', 1)")
+    End Sub
+
+    ''' <summary>The address's tab pTab; pStep on the tab, then the tab closed; what was shown is returned.</summary>
+    Private Function InTab(ByVal pTab As String, ByVal pStep As Action(Of Control)) As String
+        Dim shown As String = ""
+        Dim failures = InMainWindow(Function(m)
+                                        AdrJobs3Tests.WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, 1, False, pTab),
+                                                                AdrJobs3Tests.StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
+                                                                                                                              Messages()
+                                                                                                                              Try
+                                                                                                                                  pStep(w.Controls(0))
+                                                                                                                              Finally
+                                                                                                                                  shown = Messages()
+                                                                                                                                  If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
+                                                                                                                                  w.Close()
+                                                                                                                              End Try
+                                                                                                                          End Sub))
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Return shown
+    End Function
+
+    Private Shared Sub Value(o As Object, n As String, v As String)
+        AdrJobs3Tests.Field(Of Object)(o, n).Value = v
+    End Sub
+
+    ''' <summary>A new storage place with latitude pLat saved on the storage places tab; what the grid lists after the
+    ''' save, and after a delete if pDelete, and the messages are returned.</summary>
+    Private Function StoragePlaceSaved(ByVal pLat As String, ByVal pDelete As Boolean, ByRef pShown As String) As String
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabLager, Sub(uc)
+                                                    AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                    Value(uc, "uctLagerName", "Waldlager Nord")
+                                                    Value(uc, "uctLagerOrt", "Forstdorf")
+                                                    Value(uc, "uchLagerNationen", "D")
+                                                    Value(uc, "uctLagerGeoPositionLat", pLat)
+                                                    Value(uc, "uctLagerGeoPositionLng", "11.5")
+                                                    AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                    Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
+                                                    listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "LAGERNAME").ToString & ";" & gv.GetRowCellValue(r, "ORT").ToString & ";" & gv.GetRowCellValue(r, "T_NATIONEN_KURZ").ToString & String.Format(Globalization.CultureInfo.InvariantCulture, ";{0}", gv.GetRowCellValue(r, "LATITUDE"))))
+                                                    If Not pDelete Then
+                                                        If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(uc, "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(uc, "bbiAbbrechen")
+                                                        Exit Sub
+                                                    End If
+                                                    AdrJobs3Tests.Click(uc, "bbiLoschen")
+                                                    listed &= "/" & gv.RowCount
+                                                End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub StoragePlacesTab_APlaceSavedListedAndDeleted()
+        Dim shown As String = ""
+        Assert.Equal("Waldlager Nord;Forstdorf;D;48.1/0", StoragePlaceSaved("48.1", True, shown))
+        Assert.Contains("SI-GL-01", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ADR_LAGERPLATZ UNION ALL SELECT ID FROM GEO_POSITION").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub StoragePlacesTab_APositionOutOfRange_IsRefused()
+        Dim shown As String = ""
+        StoragePlaceSaved("95", False, shown)
+        Assert.Contains("FE-GM-08", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ADR_LAGERPLATZ").Rows.Count)
+    End Sub
+
+End Class
