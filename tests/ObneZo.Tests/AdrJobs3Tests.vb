@@ -169,6 +169,31 @@ Public Class AdrJobs3Tests
         Assert.Equal("Holzverkauf Revier Nord", listed)
     End Sub
 
+    <Fact>
+    Public Sub Calendar_AnAppointmentWithNoUserTicked_IsRefused()
+        Dim shown As String = ""
+        Dim failures = InMainWindow(Function(m)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
+                                        Dim f = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
+                                        Messages()
+                                        WithSteps(Sub() Field(Of DevExpress.XtraScheduler.SchedulerControl)(f, "SchedulerControl1").CreateNewAppointment(),
+                                                  StepOn(Of CalneRio.F_SchedulerNote)(Sub(w)
+                                                                                          Field(Of Control)(w, "tbSubject").Text = "Holzverkauf Revier Nord"
+                                                                                          ' A new appointment is private, its creator's alone: unticked first, then every user taken off.
+                                                                                          Field(Of CheckBox)(Field(Of Object)(w, "uccPrivate"), "cbValue").Checked = False
+                                                                                          Field(Of DevExpress.XtraEditors.SimpleButton)(w, "sbUsersDel").PerformClick()
+                                                                                          Field(Of Button)(w, "btnOk").PerformClick()
+                                                                                          shown = Messages()
+                                                                                          w.Close()
+                                                                                      End Sub))
+                                        f.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.True(shown.Contains("FE-AD-24"), shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM SCH_APPOINTMENTS").Rows.Count)
+    End Sub
+
     ''' <summary>The address's tab pTab as the main window's tab items open it (C_Adr.RunAdrFormTab); pStep on the tab, then
     ''' the tab closed; what the step showed is returned.</summary>
     Private Function InTab(ByVal pIdAdr As Integer, ByVal pTab As String, ByVal pStep As Action(Of Control), ParamArray pDialogs() As Tuple(Of Type, Action(Of Form))) As String
