@@ -16,3 +16,12 @@ GO
 -- The SRID that positions are stored in (the tab writes and reads its place's position in it): WGS84.
 INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'STANDART_SRID', 4326)
 GO
+-- Who added and changed a timber-list mail recipient when (the address's mail recipients tab ucAdrTabFHPmail writes them).
+ALTER TABLE ADR_FHPMAIL ADD ID_USERS INT NULL
+GO
+ALTER TABLE ADR_FHPMAIL ADD ID_USERS_ANDERUNG INT NULL
+GO
+ALTER TABLE ADR_FHPMAIL ADD DATUM DATETIME NULL
+GO
+ALTER TABLE ADR_FHPMAIL ADD DATUM_ANDERUNG DATETIME NULL
+GO

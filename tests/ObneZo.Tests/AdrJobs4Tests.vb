@@ -79,4 +79,31 @@ Public Class AdrJobs4Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ADR_LAGERPLATZ").Rows.Count)
     End Sub
 
+    ''' <summary>A timber-list mail recipient pMail saved on the mail recipients tab; what the grid lists and the messages.</summary>
+    Private Function MailRecipientSaved(ByVal pMail As String, ByRef pShown As String) As String
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabFHPmail, Sub(uc)
+                                                      AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                      Value(uc, "uctTechEmail", pMail)
+                                                      AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
+                                                      listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "TECH_EMAIL").ToString))
+                                                  End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub MailRecipientsTab_ARecipientSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("holz@forst.example", MailRecipientSaved("holz@forst.example", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub MailRecipientsTab_NoAddress_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", MailRecipientSaved("", shown))
+        Assert.Contains("FE-GL-49", shown)
+    End Sub
+
 End Class
