@@ -106,4 +106,34 @@ Public Class AdrJobs4Tests
         Assert.Contains("FE-GL-49", shown)
     End Sub
 
+    ''' <summary>A certificate of kind pKind saved on the certificates tab; what the grid lists and the messages.</summary>
+    Private Function CertificateSaved(ByVal pKind As String, ByRef pShown As String) As String
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ZERT_ART (KURZ, LANG, UNZULASSIG) VALUES (N'PEFC', N'PEFC-zertifiziert', 0)")
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabZert, Sub(uc)
+                                                   AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                   Value(uc, "uchZertArt", pKind)
+                                                   Value(uc, "uctZertNr", "Z-4711")
+                                                   AdrJobs3Tests.Field(Of Object)(uc, "ucdZertDatumVon").Value = Now.Date
+                                                   AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                   Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvZert")
+                                                   listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "T_ZERT_ARTKURZ").ToString & ";" & gv.GetRowCellValue(r, "NUMMER").ToString))
+                                               End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub CertificatesTab_ACertificateSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("PEFC;Z-4711", CertificateSaved("PEFC", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CertificatesTab_NoKind_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", CertificateSaved("", shown))
+        Assert.Contains("FE-GL-49", shown)
+    End Sub
+
 End Class
