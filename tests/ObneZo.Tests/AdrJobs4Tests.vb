@@ -136,4 +136,33 @@ Public Class AdrJobs4Tests
         Assert.Contains("FE-GL-49", shown)
     End Sub
 
+    ''' <summary>A fee named pName saved on the fees tab; what the grid lists and the messages.</summary>
+    Private Function FeeSaved(ByVal pName As String, ByRef pShown As String) As String
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabGebuhren, Sub(uc)
+                                                       AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                       Value(uc, "uctGebuhrBezeich", pName)
+                                                       Value(uc, "uctGebuhrKennzeich", "VG")
+                                                       Value(uc, "ucnGebuhrWert", "12")
+                                                       AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGebuhren")
+                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString & ";" & CDec(gv.GetRowCellValue(r, "WERT")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))
+                                                   End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub FeesTab_AFeeSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("Verwaltungsgebühr;12.00", FeeSaved("Verwaltungsgebühr", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub FeesTab_NoName_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", FeeSaved("", shown))
+        Assert.Contains("FE-GL-49", shown)
+    End Sub
+
 End Class
