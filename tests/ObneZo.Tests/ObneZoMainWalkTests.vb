@@ -179,11 +179,7 @@ Public Class ObneZoMainWalkTests
         {"bbiExportToXLSX", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
         {"bbiExportToRTF", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
         {"bbiExportToText", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
-        {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"},
-        {"bbiTAAssistantAusWB", "runs on a wood owner's contract (LogistikJobs2Tests); on a database without one its assistant list throws (not followed up)"},
-        {"bbiTAAssistantAusRech", "the transport assistant from a customer's contract (issue 24 L4) not done"},
-        {"bbiTAPlanAusWB", "the transport planning (issue 24 L4) not done"},
-        {"bbiTAPlanAusRech", "the transport planning (issue 24 L4) not done"}}
+        {"bbiExportToCSV", "the file is written (SettingsJobsTests); opening it with the desktop's program (C_PrintXtra.OpenFile): Mono's shell execute hands no document to an opener"}}
 
     ''' <summary>
     ''' Every item of the ribbon (and so of the grid's menu, which repeats the ribbon's groups), clicked once on the first node
