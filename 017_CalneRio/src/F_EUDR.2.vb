@@ -76,7 +76,7 @@ Partial Public Class F_EUDR
         ucDataBririvoLI.Init("EUDR", "LIEFERSCHEIN", C_Gen.GetFrom(C_Gen.TypGen("LIEFERSCHEIN"), 97, ""), "LIEFERSCHEIN_EUDR_KOPF.ID_EUDR_KOPF  =" & IdKopf)
         ucDataBririvoAN.Init("EUDR", "ANNAHMESCHEIN", C_Gen.GetFrom(C_Gen.TypGen("ANNAHMESCHEIN"), 85, ""), "ANNAHMESCHEIN_EUDR_KOPF.ID_EUDR_KOPF  =" & IdKopf)
         ucDataAuftrag.Init("EUDR", "AUFTRAGE", C_Gen.GetFrom(C_Gen.TypGen(C_Gen.TypGen("AUFTRAGE")), 90, ""), "AUFTRAG_EUDR_KOPF.ID_EUDR_KOPF  =" & IdKopf)
-        ucDataCIM.Init("EUDR", "CIM", C_Gen.GetFrom(C_Gen.TypGen(C_Gen.TypGen("CIM")), 180, ""), "CIM_KOPF_EUDR_KOPF.ID_CIM_KOPF  =" & IdKopf)
+        ucDataCIM.Init("EUDR", "CIM", C_Gen.GetFrom(C_Gen.TypGen(C_Gen.TypGen("CIM")), 180, ""), "CIM_KOPF_EUDR_KOPF.ID_EUDR_KOPF  =" & IdKopf)
 
         'Datenbankgebundene Felder (Checkboxen)
         RefreshData()

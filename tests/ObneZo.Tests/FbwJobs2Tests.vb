@@ -178,4 +178,19 @@ Public Class FbwJobs2Tests
         Assert.Equal("1|Freischneiden", String.Join("|", r.Rows(0).ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub F_EUDR_CimPage_ShowsTheStatementsNotes()
+        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
+            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-2', 1, 1, 1)",
+            "INSERT INTO CIM_KOPF (NUMMER, ID_ACL, ID_ACL_ORG) VALUES (N'CIM-1', 1, 1)",
+            "INSERT INTO CIM_KOPF (NUMMER, ID_ACL, ID_ACL_ORG) VALUES (N'CIM-2', 1, 1)",
+            "INSERT INTO CIM_KOPF_EUDR_KOPF (ID_EUDR_KOPF, ID_CIM_KOPF) VALUES (1, 2)")
+        InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
+                                   Sub(f)
+                                       Dim t = CType(M(M(f, "ucDataCIM"), "gcData").DataSource, DataTable)
+                                       Assert.True(1 = t.Rows.Count, Messages())
+                                       Assert.Equal(2, CInt(t.Rows(0)(0)))
+                                   End Sub)
+    End Sub
+
 End Class
