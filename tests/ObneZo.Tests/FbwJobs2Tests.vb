@@ -193,4 +193,43 @@ Public Class FbwJobs2Tests
                                    End Sub)
     End Sub
 
+    ''' <summary>An other measures' measure's plan page (ucOBRINO_PlanSonstige) in edit mode; pSteps gets the form and the page.</summary>
+    Private Sub InOtherMeasuresPlan(pSteps As Action(Of Form, Control))
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO T_MASSNAHME (KURZ, LANG, LDNR) VALUES (N'ZA', N'Zaun', 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpPlan")
+                                                      Click(f, "bbiBearbeiten")
+                                                      Dim p = CType(M(f, "xtpPlan"), Control).Controls(0)
+                                                      M(p, "uchSonstMassnahme").ValueID = "1"
+                                                      pSteps(f, p)
+                                                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_PlanPage_OtherMeasuresPlanSaved()
+        InOtherMeasuresPlan(Sub(f, p)
+                                M(p, "ucnSonstAufwandSoll").Value = 12.5D
+                                Click(f, "bbiSpeichern")
+                            End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, ID_T_MASSNAHME, AUFWAND_SOLL FROM OBRINO_PLAN_SONSTIGE")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("1|1|12.5", String.Join("|", r.Rows(0)(0), r.Rows(0)(1), CDec(r.Rows(0)(2)).ToString("0.0", Globalization.CultureInfo.InvariantCulture)))
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_PlanPage_MaterialWithoutItsQuantity_IsRefused()
+        InOtherMeasuresPlan(Sub(f, p)
+                                Dim gv = CType(M(M(p, "ucGridMaterial"), "gvMaterial"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                gv.AddNewRow()
+                                gv.SetRowCellValue(gv.FocusedRowHandle, "ID_WARENKATALOG", 1)
+                                Click(f, "bbiSpeichern")
+                                Assert.Contains("FE-G1-39", Messages())
+                                Click(f, "bbiAbbrechen")
+                            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_PLAN_SONSTIGE").Rows.Count)
+    End Sub
+
 End Class
