@@ -49,6 +49,17 @@ namespace Microsoft.Data.SqlClient
             sql = TSqlMerge.Rewrite(sql);
             sql = TSqlOrderBy.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
+            sql = TSql.FullText(sql, table =>
+            {
+                var names = new System.Collections.Generic.List<string>();
+                using (var c = Connection.Inner.CreateCommand())
+                {
+                    c.CommandText = "SELECT name FROM pragma_table_info(@t) WHERE type LIKE '%CHAR%' OR type LIKE '%TEXT%'";
+                    c.Parameters.Add(new SqliteParameter("@t", table));
+                    using (var r = c.ExecuteReader()) while (r.Read()) names.Add(r.GetString(0));
+                }
+                return names;
+            });
             string translated = TSql.Translate(sql, Connection.Database);
             var cmd = Connection.Inner.CreateCommand();
             cmd.CommandText = translated;

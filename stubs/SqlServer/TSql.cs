@@ -62,6 +62,16 @@ namespace Microsoft.Data.SqlClient
             Regex.Matches(Mask(sqliteText, out _), @"(?<![@\w])@(\w+)").Cast<Match>().Select(m => m.Groups[1].Value)
                  .Distinct(StringComparer.OrdinalIgnoreCase);
 
+        /// <summary>Full-text search CONTAINS(t.*, 'text') and CONTAINS(col, 'text'), in its plainest form: the term (its quotes and
+        /// prefix * dropped) found in one of the text columns of table t (those that textColumns gives) or in the column.</summary>
+        internal static string FullText(string sql, Func<string, IEnumerable<string>> textColumns) =>
+            Regex.Replace(sql, @"\bCONTAINS\s*\(\s*([\w.]+?)(\.\*)?\s*,\s*'((?:[^']|'')*)'\s*\)", m =>
+            {
+                string like = " LIKE '%" + m.Groups[3].Value.Replace("\"", "").Replace("*", "") + "%'";
+                var cols = m.Groups[2].Success ? textColumns(m.Groups[1].Value).Select(c => m.Groups[1].Value + ".[" + c + "]") : new[] { m.Groups[1].Value };
+                return "(" + string.Join(" OR ", cols.Select(c => c + like).DefaultIfEmpty("1 = 0")) + ")";
+            }, I);
+
         internal static string Translate(string sql, string catalog = "")
         {
             string s = Mask(sql ?? "", out var lits);

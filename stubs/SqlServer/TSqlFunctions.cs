@@ -218,11 +218,11 @@ namespace Microsoft.Data.SqlClient
             }
         }
 
-        /// <summary>FULLTEXTSERVICEPROPERTY(name): no full-text search here, so 0.</summary>
+        /// <summary>FULLTEXTSERVICEPROPERTY(name): full-text search is here (CONTAINS, see TSql.FullText), so 1.</summary>
         [SqliteFunction(Name = "fulltextserviceproperty", Arguments = 1, FuncType = FunctionType.Scalar)]
         private sealed class FullTextServiceProperty : SqliteFunction
         {
-            public override object Invoke(object[] args) => 0L;
+            public override object Invoke(object[] args) => 1L;
         }
 
         /// <summary>CHARINDEX(find, text[, start]): 1-based position, 0 when not found, case-insensitive.</summary>

@@ -340,4 +340,31 @@ Public Class SettingsJobs3Tests
         Assert.Equal({1, 2, 1}, rows.ToArray)
         Assert.Equal("Orte|Bonner", chosen)
     End Sub
+
+    <Fact>
+    Public Sub FullTextSearch_OnTheAddressNode_FindsTheAddressThatHoldsTheTerm()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichtenhof', N'Anna', 1), (N'1002', N'TA', N'Tanne', N'Karl', 1)")
+        Dim found As String = ""
+        Dim user As New Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of CalneRio.F_InputBox)().FirstOrDefault(Function(x) x.Visible)
+                                  If d Is Nothing Then Exit Sub
+                                  user.Stop()
+                                  Field(Of Control)(d, "txtEdit").Text = "fichten"
+                                  Field(Of Button)(d, "bOK").PerformClick()
+                              End Sub
+        ' As the start asks the server whether full-text search is installed (AppMgr after the login).
+        Dim installedBefore = LanviVo.C_SharedData.isFullTextInstalled
+        LanviVo.C_SharedData.isFullTextInstalled = DorlaVex.C_Data.Table("select fulltextserviceproperty('isfulltextinstalled')").Rows(0)(0).ToString = "1"
+        Dim failures = InMainWindow(Function(m)
+                                        user.Start()
+                                        NetJobsTests.ClickInNode(m, "ADR_ALL", "bbiFullTextSearch")
+                                        found = String.Join(",", Field(Of DataTable)(m, "dtFullText").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        LanviVo.C_SharedData.isFullTextInstalled = installedBefore
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal(DorlaVex.C_Data.Table("SELECT ID FROM ADR WHERE NAME = 'Fichtenhof'").Rows(0)(0).ToString, found)
+    End Sub
 End Class
