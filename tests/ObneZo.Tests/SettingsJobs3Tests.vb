@@ -367,4 +367,37 @@ Public Class SettingsJobs3Tests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Equal(DorlaVex.C_Data.Table("SELECT ID FROM ADR WHERE NAME = 'Fichtenhof'").Rows(0)(0).ToString, found)
     End Sub
+
+    <Fact>
+    Public Sub PreviewRow_TextSavedForTheColumnModel_ShowsUnderTheAddress()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, MODEL_PREVIEWROW) VALUES (N'Orte', N'12', N'VIEW_ADR', 1, 0, N'12')")
+        Dim stage As String = "", shown As String = ""
+        Dim user As New Timer With {.Interval = 250}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of CalneRio.F_PreviewRow)().FirstOrDefault(Function(x) x.Visible)
+                                  If d Is Nothing OrElse stage <> "" Then Exit Sub
+                                  stage = "saved"
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
+                                  Dim rich = Field(Of DevExpress.XtraRichEdit.RichEditControl)(d, "recRich")
+                                  rich.Document.InsertText(rich.Document.CaretPosition, " (Wohnort)")
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                              End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Spalten").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Caption = "Orte").Item.PerformClick()
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiPreviewEdit").PerformClick()
+                                        user.Stop()
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        shown = gv.GetRowPreviewDisplayText(0)
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal("saved", stage)
+        Assert.Equal("12|<<v12>> (Wohnort)", String.Join("|", DorlaVex.C_Data.Table("SELECT MODEL_PREVIEWROW, PREVIEWROW_FORMAT FROM MODELS WHERE NAME = 'Orte'").Rows(0).ItemArray))
+        Assert.Equal("Bonn (Wohnort)", shown)
+    End Sub
 End Class
