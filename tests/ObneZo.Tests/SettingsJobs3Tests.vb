@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, combined models, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, a custom report template, the report converter, the internet settings, combined models, the full-text search, the preview row, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests
@@ -339,5 +339,65 @@ Public Class SettingsJobs3Tests
         Assert.Equal("Bonn kurz 1 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT NAME, ID_MODELS_VIEW, ID_MODELS_SEL FROM MODELS_KOMBI").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal({1, 2, 1}, rows.ToArray)
         Assert.Equal("Orte|Bonner", chosen)
+    End Sub
+
+    <Fact>
+    Public Sub FullTextSearch_OnTheAddressNode_FindsTheAddressThatHoldsTheTerm()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichtenhof', N'Anna', 1), (N'1002', N'TA', N'Tanne', N'Karl', 1)")
+        Dim found As String = ""
+        Dim user As New Timer With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of CalneRio.F_InputBox)().FirstOrDefault(Function(x) x.Visible)
+                                  If d Is Nothing Then Exit Sub
+                                  user.Stop()
+                                  Field(Of Control)(d, "txtEdit").Text = "fichten"
+                                  Field(Of Button)(d, "bOK").PerformClick()
+                              End Sub
+        ' As the start asks the server whether full-text search is installed (AppMgr after the login).
+        Dim installedBefore = LanviVo.C_SharedData.isFullTextInstalled
+        LanviVo.C_SharedData.isFullTextInstalled = DorlaVex.C_Data.Table("select fulltextserviceproperty('isfulltextinstalled')").Rows(0)(0).ToString = "1"
+        Dim failures = InMainWindow(Function(m)
+                                        user.Start()
+                                        NetJobsTests.ClickInNode(m, "ADR_ALL", "bbiFullTextSearch")
+                                        found = String.Join(",", Field(Of DataTable)(m, "dtFullText").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        LanviVo.C_SharedData.isFullTextInstalled = installedBefore
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal(DorlaVex.C_Data.Table("SELECT ID FROM ADR WHERE NAME = 'Fichtenhof'").Rows(0)(0).ToString, found)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewRow_TextSavedForTheColumnModel_ShowsUnderTheAddress()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, MODEL_PREVIEWROW) VALUES (N'Orte', N'12', N'VIEW_ADR', 1, 0, N'12')")
+        Dim stage As String = "", shown As String = ""
+        Dim user As New Timer With {.Interval = 250}
+        AddHandler user.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of CalneRio.F_PreviewRow)().FirstOrDefault(Function(x) x.Visible)
+                                  If d Is Nothing OrElse stage <> "" Then Exit Sub
+                                  stage = "saved"
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()
+                                  Dim rich = Field(Of DevExpress.XtraRichEdit.RichEditControl)(d, "recRich")
+                                  rich.Document.InsertText(rich.Document.CaretPosition, " (Wohnort)")
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                                  Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                              End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Field(Of DevExpress.XtraBars.BarSubItem)(f, "bsiModel_Spalten").ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).First(Function(l) l.Item.Caption = "Orte").Item.PerformClick()
+                                        user.Start()
+                                        Field(Of DevExpress.XtraBars.BarItem)(f, "bbiPreviewEdit").PerformClick()
+                                        user.Stop()
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        shown = gv.GetRowPreviewDisplayText(0)
+                                        Return New List(Of String)
+                                    End Function)
+        user.Dispose()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal("saved", stage)
+        Assert.Equal("12|<<v12>> (Wohnort)", String.Join("|", DorlaVex.C_Data.Table("SELECT MODEL_PREVIEWROW, PREVIEWROW_FORMAT FROM MODELS WHERE NAME = 'Orte'").Rows(0).ItemArray))
+        Assert.Equal("Bonn (Wohnort)", shown)
     End Sub
 End Class
