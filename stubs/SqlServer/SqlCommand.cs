@@ -49,7 +49,7 @@ namespace Microsoft.Data.SqlClient
             sql = TSqlMerge.Rewrite(sql);
             sql = TSqlOrderBy.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);
-            string translated = TSql.Translate(sql, Connection.Database);
+            string translated = TSql.Translate(sql, Connection.Database, IsTable);
             var cmd = Connection.Inner.CreateCommand();
             cmd.CommandText = translated;
             var tx = Connection.Transaction;
@@ -63,6 +63,18 @@ namespace Microsoft.Data.SqlClient
                 cmd.Parameters.Add(new SqliteParameter("@" + name, value));
             }
             return cmd;
+        }
+
+        /// <summary>Whether the database holds a table of that name (sp_rename's object).</summary>
+        private bool IsTable(string name)
+        {
+            using (var c = Connection.Inner.CreateCommand())
+            {
+                c.CommandText = "SELECT COUNT(*) FROM sqlite_master WHERE type = 'table' AND name = @name COLLATE NOCASE";
+                c.Parameters.Add(new SqliteParameter("@name", name));
+                if (Connection.Transaction?.Inner != null) c.Transaction = Connection.Transaction.Inner;
+                return Convert.ToInt32(c.ExecuteScalar()) > 0;
+            }
         }
 
         /// <summary>

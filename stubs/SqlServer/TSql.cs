@@ -62,9 +62,18 @@ namespace Microsoft.Data.SqlClient
             Regex.Matches(Mask(sqliteText, out _), @"(?<![@\w])@(\w+)").Cast<Match>().Select(m => m.Groups[1].Value)
                  .Distinct(StringComparer.OrdinalIgnoreCase);
 
-        internal static string Translate(string sql, string catalog = "")
+        internal static string Translate(string sql, string catalog = "", Func<string, bool> isTable = null)
         {
             string s = Mask(sql ?? "", out var lits);
+            // EXEC sp_rename 'old', 'new'[, 'COLUMN']: a table renamed, or the column of 'table.column'; the names of keys and
+            // defaults (not tables: isTable), which SQLite keeps none of, are left.
+            s = Regex.Replace(s, "\\bEXEC(?:UTE)?\\s+sp_rename\\s+\u0001(\\d+)\u0002\\s*,\\s*\u0001(\\d+)\u0002(\\s*,\\s*\u0001\\d+\u0002)?", m =>
+            {
+                string from = lits[int.Parse(m.Groups[1].Value)].Trim('\''), to = lits[int.Parse(m.Groups[2].Value)].Trim('\'');
+                int dot = from.LastIndexOf('.');
+                if (dot > 0) return ";ALTER TABLE \"" + from.Substring(0, dot) + "\" RENAME COLUMN \"" + from.Substring(dot + 1) + "\" TO \"" + to + "\";";
+                return isTable != null && isTable(from) ? ";ALTER TABLE \"" + from + "\" RENAME TO \"" + to + "\";" : ";";
+            }, I);
             s = Regex.Replace(s, @"\bDB_NAME\s*\(\s*\)", "'" + (catalog ?? "").Replace("'", "''") + "'", I);
             s = Regex.Replace(s, @"@@VERSION\b", "('Microsoft SQL Server stand-in on SQLite ' || sqlite_version())", I);
             s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);

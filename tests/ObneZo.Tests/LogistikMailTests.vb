@@ -212,4 +212,73 @@ Public Class LogistikMailTests
         If failure.Count > 0 Then Throw New Exception("in the column choice", failure(0))
     End Sub
 
+    ''' <summary>In the main window: pOpen opens a dialog of type T; pStep runs on it once it is shown, then it is closed.</summary>
+    Private Sub InDialog(Of T As Form)(ByVal pOpen As Action(Of Global.ObneZo.F_Main_Ribb), ByVal pStep As Action(Of T))
+        Dim failure As Exception = Nothing
+        InMain(Sub(f)
+                   Dim tm As New Timer With {.Interval = 200}
+                   AddHandler tm.Tick, Sub()
+                                           Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                           If d Is Nothing Then Exit Sub
+                                           tm.Stop()
+                                           Try
+                                               pStep(d)
+                                           Catch ex As Exception
+                                               failure = ex
+                                           End Try
+                                           d.Close()
+                                       End Sub
+                   tm.Start()
+                   pOpen(f)
+                   tm.Dispose()
+               End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the dialog; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>The free object type Hochstand (its table GTO_HOCHSTAND with a field HOEHE) and its object 1, 4 high.</summary>
+    Private Shared Sub HochstandType()
+        For Each s In {"INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL, LDNR) VALUES (N'Hochstand', N'GTO_HOCHSTAND', 1)",
+                       "INSERT INTO GEO_TYP_OBJECT_FIELD (ID_GEO_TYP_OBJECT_TABLE, FIELD_NAME_LOGIC, FIELD_NAME_PHYSICAL, DATA_TYPE, IST_FK, IST_SYSTEM) VALUES (1, N'Hoehe', N'HOEHE', N'INT', 0, 0)",
+                       CalneRio.c_geo_typ_object.CreateSQLcommandNewTable("GTO_HOCHSTAND"), "ALTER TABLE GTO_HOCHSTAND ADD HOEHE INT NULL",
+                       "INSERT INTO GTO_HOCHSTAND (ID_ACL, ID_USERS, ID_USERS_ANDERUNG, HOEHE) VALUES (1, 1, 1, 4)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FreeObject_WithAPosition_IsAMarkerOnItsTypesMap()
+        HochstandType()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (7.85 47.99)')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_GTO_KARTE (GTO_ID, GTO_TABLE_NAME, TYP, BESCHREIBUNG, ID_GEO_POSITION) VALUES (1, N'GTO_HOCHSTAND', N'POINT', N'Hochstand 1', 1)")
+        InDialog(Of CalneRio.F_A_GTO_Map)(Sub(f)
+                                             ImportJobsTests.FocusNode(f, "FREIOBJEKTE_GTO_HOCHSTAND")
+                                             LogistikJobsTests.Click(f, "bbiMap")
+                                         End Sub,
+                                         Sub(m)
+                                             Dim marker = CType(LogistikJobsTests.M(m, "gOverlay"), GMap.NET.WindowsForms.GMapOverlay).Markers.Single
+                                             Assert.Equal(47.99, marker.Position.Lat, 6)
+                                             Assert.Equal(7.85, marker.Position.Lng, 6)
+                                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FreeObjectType_TableRenamed_ItsObjectsListedUnderTheNewName()
+        HochstandType()
+        InDialog(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub(f) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "OBJEKTTYPEN", 1, False),
+                                                Sub(d)
+                                                    LogistikJobsTests.Click(d, "bbiBearbeiten")
+                                                    LogistikJobsTests.M(d, "uctTableNamePhysical").Value = "KANZEL"
+                                                    LogistikJobsTests.Click(d, "bbiSpeichern")
+                                                End Sub)
+        Dim shown = Messages()
+        Assert.True(shown = "", shown)
+        Assert.Equal("GTO_KANZEL", DorlaVex.C_Data.Table("SELECT TABLE_NAME_PHYSICAL FROM GEO_TYP_OBJECT_TABLE").Rows(0)(0).ToString)
+        Dim listed As New List(Of String)
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "FREIOBJEKTE_GTO_KANZEL")
+                   listed = ImportJobsTests.Listed(f, "HOEHE")
+               End Sub)
+        Assert.Equal({"4"}, listed)
+    End Sub
+
 End Class
