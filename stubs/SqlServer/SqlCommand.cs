@@ -60,7 +60,7 @@ namespace Microsoft.Data.SqlClient
                 }
                 return names;
             });
-            string translated = TSql.Translate(sql, Connection.Database);
+            string translated = TSql.Translate(sql, Connection.Database, IsTable);
             var cmd = Connection.Inner.CreateCommand();
             cmd.CommandText = translated;
             var tx = Connection.Transaction;
@@ -74,6 +74,18 @@ namespace Microsoft.Data.SqlClient
                 cmd.Parameters.Add(new SqliteParameter("@" + name, value));
             }
             return cmd;
+        }
+
+        /// <summary>Whether the database holds a table of that name (sp_rename's object).</summary>
+        private bool IsTable(string name)
+        {
+            using (var c = Connection.Inner.CreateCommand())
+            {
+                c.CommandText = "SELECT COUNT(*) FROM sqlite_master WHERE type = 'table' AND name = @name COLLATE NOCASE";
+                c.Parameters.Add(new SqliteParameter("@name", name));
+                if (Connection.Transaction?.Inner != null) c.Transaction = Connection.Transaction.Inner;
+                return Convert.ToInt32(c.ExecuteScalar()) > 0;
+            }
         }
 
         /// <summary>
