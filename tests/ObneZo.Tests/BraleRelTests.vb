@@ -12,7 +12,7 @@ Imports Xunit
 ''' </summary>
 Public Class BraleRelTests
 
-    Private Shared Function ServicePort() As Integer
+    Friend Shared Function ServicePort() As Integer
         Dim setting As String = Environment.GetEnvironmentVariable("OBNEZO_TEST_SERVICE_PORT")
         If Not String.IsNullOrEmpty(setting) Then Return CInt(setting)
         Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
