@@ -165,4 +165,36 @@ Public Class AdrJobs4Tests
         Assert.Contains("FE-GL-49", shown)
     End Sub
 
+    ''' <summary>A forest site of district pWO1 saved on the forest sites tab; what the grid lists and the messages.</summary>
+    Private Function ForestSiteSaved(ByVal pWO1 As String, ByRef pShown As String) As String
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabQuasator, Sub(uc)
+                                                       AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                       Value(uc, "uchWOACLOrg", "ZENTRALE")
+                                                       Value(uc, "uctWO1", pWO1)
+                                                       Value(uc, "uctLang", "Buchenhang")
+                                                       AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvQuasator")
+                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "WO1").ToString & ";" & gv.GetRowCellValue(r, "LANG").ToString & ";" & gv.GetRowCellValue(r, "ACL_KURZ").ToString))
+                                                   End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub ForestSitesTab_ASiteSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("12;Buchenhang;ZENTRALE", ForestSiteSaved("12", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ForestSitesTab_NoDistrict_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", ForestSiteSaved("", shown))
+        Assert.Contains("FE-GL-49", shown)
+    End Sub
+
 End Class
