@@ -197,4 +197,34 @@ Public Class AdrJobs4Tests
         Assert.Contains("FE-GL-49", shown)
     End Sub
 
+    ''' <summary>District Waldau with share pShare saved on the cadastral districts tab; what the grid lists and the messages.</summary>
+    Private Function DistrictSaved(ByVal pShare As String, ByRef pShown As String) As String
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
+                                                        AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                        Value(uc, "uchGemarkung", "WAU")
+                                                        Value(uc, "ucnGemarkungAnteil", pShare)
+                                                        AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                        Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGemarkung")
+                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "GEMARKUNG").ToString & ";" & CDec(gv.GetRowCellValue(r, "ANTEIL_PERCENT")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
+                                                    End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub DistrictsTab_ADistrictSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("Waldau;40", DistrictSaved("40", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub DistrictsTab_AShareOver100_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", DistrictSaved("150", shown))
+        Assert.Contains("FE-SD-08", shown)
+    End Sub
+
 End Class
