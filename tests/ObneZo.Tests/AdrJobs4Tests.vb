@@ -227,4 +227,21 @@ Public Class AdrJobs4Tests
         Assert.Contains("FE-SD-08", shown)
     End Sub
 
+    <Fact>
+    Public Sub EudrTab_AccessSavedAndShownAgain()
+        Dim shownAgain As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
+                                                      AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                                                      Value(uc, "uctBenutzer", "forst-anna")
+                                                      Value(uc, "uctPasswort", "Fichte#7")
+                                                      AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                      shownAgain = AdrJobs3Tests.Field(Of Object)(uc, "uctBenutzer").Value & ";" & AdrJobs3Tests.Field(Of Object)(uc, "uctPasswort").Value
+                                                  End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("forst-anna;Fichte#7", shownAgain)
+        Dim stored = DorlaVex.C_Data.Table("SELECT EUDR_USERNAME, EUDR_PASSWORT FROM ADR WHERE ID = 1").Rows(0)
+        Assert.Equal("forst-anna", stored("EUDR_USERNAME").ToString)
+        Assert.NotEqual("Fichte#7", stored("EUDR_PASSWORT").ToString)
+    End Sub
+
 End Class
