@@ -244,4 +244,21 @@ Public Class AdrJobs4Tests
         Assert.NotEqual("Fichte#7", stored("EUDR_PASSWORT").ToString)
     End Sub
 
+    <Fact>
+    Public Sub SubsidiesTab_AGrantSavedAndListed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'FBG', N'Forstbetriebsgemeinschaft', N'WBFBG')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc)
+                                                            AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                            Value(uc, "uctZuwendungsbescheid", "ZB-2026-7")
+                                                            Value(uc, "ucnProzentFoerderung", "50")
+                                                            AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                            Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvFoerderung")
+                                                            listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "ZUWENDUNGSBESCHEID").ToString & ";" & CDec(gv.GetRowCellValue(r, "PROZENT_FOERDERUNG")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
+                                                        End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("ZB-2026-7;50", listed)
+    End Sub
+
 End Class
