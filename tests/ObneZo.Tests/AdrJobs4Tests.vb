@@ -25,7 +25,8 @@ Public Class AdrJobs4Tests
                                                                                                                                   pStep(w.Controls(0))
                                                                                                                               Finally
                                                                                                                                   shown = Messages()
-                                                                                                                                  If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
+                                                                                                                                  Dim hasCancel = w.Controls(0).GetType().GetProperty("bbiAbbrechen", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
+                                                                                                                                  If hasCancel AndAlso AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
                                                                                                                                   w.Close()
                                                                                                                               End Try
                                                                                                                           End Sub))
@@ -259,6 +260,19 @@ Public Class AdrJobs4Tests
                                                         End Sub)
         Assert.True(shown = "", shown)
         Assert.Equal("ZB-2026-7;50", listed)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsTab_AnInvoiceDocumentListed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ADR_KU, RE_NUMMER) VALUES (1, N'R-2026-5')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'R-2026-5.pdf')")
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabBeleg, Sub(uc)
+                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvBelege")
+                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "DOC_NUMMER").ToString & ";" & gv.GetRowCellValue(r, "DOC_FILENAME").ToString & ";" & gv.GetRowCellValue(r, "MODULE").ToString))
+                                                   End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("R-2026-5;R-2026-5.pdf;RECH", listed)
     End Sub
 
 End Class
