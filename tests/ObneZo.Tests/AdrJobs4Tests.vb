@@ -25,7 +25,8 @@ Public Class AdrJobs4Tests
                                                                                                                                   pStep(w.Controls(0))
                                                                                                                               Finally
                                                                                                                                   shown = Messages()
-                                                                                                                                  If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
+                                                                                                                                  Dim hasCancel = w.Controls(0).GetType().GetProperty("bbiAbbrechen", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
+                                                                                                                                  If hasCancel AndAlso AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
                                                                                                                                   w.Close()
                                                                                                                               End Try
                                                                                                                           End Sub))
@@ -163,6 +164,115 @@ Public Class AdrJobs4Tests
         Dim shown As String = ""
         Assert.Equal("", FeeSaved("", shown))
         Assert.Contains("FE-GL-49", shown)
+    End Sub
+
+    ''' <summary>A forest site of district pWO1 saved on the forest sites tab; what the grid lists and the messages.</summary>
+    Private Function ForestSiteSaved(ByVal pWO1 As String, ByRef pShown As String) As String
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabQuasator, Sub(uc)
+                                                       AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                       Value(uc, "uchWOACLOrg", "ZENTRALE")
+                                                       Value(uc, "uctWO1", pWO1)
+                                                       Value(uc, "uctLang", "Buchenhang")
+                                                       AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvQuasator")
+                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "WO1").ToString & ";" & gv.GetRowCellValue(r, "LANG").ToString & ";" & gv.GetRowCellValue(r, "ACL_KURZ").ToString))
+                                                   End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub ForestSitesTab_ASiteSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("12;Buchenhang;ZENTRALE", ForestSiteSaved("12", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ForestSitesTab_NoDistrict_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", ForestSiteSaved("", shown))
+        Assert.Contains("FE-GL-49", shown)
+    End Sub
+
+    ''' <summary>District Waldau with share pShare saved on the cadastral districts tab; what the grid lists and the messages.</summary>
+    Private Function DistrictSaved(ByVal pShare As String, ByRef pShown As String) As String
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
+        Dim listed As String = ""
+        pShown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
+                                                        AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                        Value(uc, "uchGemarkung", "WAU")
+                                                        Value(uc, "ucnGemarkungAnteil", pShare)
+                                                        AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                        Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGemarkung")
+                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "GEMARKUNG").ToString & ";" & CDec(gv.GetRowCellValue(r, "ANTEIL_PERCENT")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
+                                                    End Sub)
+        Return listed
+    End Function
+
+    <Fact>
+    Public Sub DistrictsTab_ADistrictSavedAndListed()
+        Dim shown As String = ""
+        Assert.Equal("Waldau;40", DistrictSaved("40", shown))
+        Assert.True(shown = "", shown)
+    End Sub
+
+    <Fact>
+    Public Sub DistrictsTab_AShareOver100_IsRefused()
+        Dim shown As String = ""
+        Assert.Equal("", DistrictSaved("150", shown))
+        Assert.Contains("FE-SD-08", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EudrTab_AccessSavedAndShownAgain()
+        Dim shownAgain As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
+                                                      AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                                                      Value(uc, "uctBenutzer", "forst-anna")
+                                                      Value(uc, "uctPasswort", "Fichte#7")
+                                                      AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                      shownAgain = AdrJobs3Tests.Field(Of Object)(uc, "uctBenutzer").Value & ";" & AdrJobs3Tests.Field(Of Object)(uc, "uctPasswort").Value
+                                                  End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("forst-anna;Fichte#7", shownAgain)
+        Dim stored = DorlaVex.C_Data.Table("SELECT EUDR_USERNAME, EUDR_PASSWORT FROM ADR WHERE ID = 1").Rows(0)
+        Assert.Equal("forst-anna", stored("EUDR_USERNAME").ToString)
+        Assert.NotEqual("Fichte#7", stored("EUDR_PASSWORT").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub SubsidiesTab_AGrantSavedAndListed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'FBG', N'Forstbetriebsgemeinschaft', N'WBFBG')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc)
+                                                            AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                            Value(uc, "uctZuwendungsbescheid", "ZB-2026-7")
+                                                            Value(uc, "ucnProzentFoerderung", "50")
+                                                            AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                            Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvFoerderung")
+                                                            listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "ZUWENDUNGSBESCHEID").ToString & ";" & CDec(gv.GetRowCellValue(r, "PROZENT_FOERDERUNG")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
+                                                        End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("ZB-2026-7;50", listed)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsTab_AnInvoiceDocumentListed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ADR_KU, RE_NUMMER) VALUES (1, N'R-2026-5')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'R-2026-5.pdf')")
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabBeleg, Sub(uc)
+                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvBelege")
+                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "DOC_NUMMER").ToString & ";" & gv.GetRowCellValue(r, "DOC_FILENAME").ToString & ";" & gv.GetRowCellValue(r, "MODULE").ToString))
+                                                   End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("R-2026-5;R-2026-5.pdf;RECH", listed)
     End Sub
 
 End Class
