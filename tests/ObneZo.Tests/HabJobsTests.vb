@@ -45,6 +45,8 @@ Public Class HabJobsTests
                                Try
                                    pStep(f)
                                    f.Close()
+                                   ' A window whose close its own check refused (an entry left unsaved) is not left to later tests.
+                                   If Not f.IsDisposed AndAlso Not f.Modal Then f.Dispose()
                                Catch ex As Exception
                                    failure = ex
                                End Try

@@ -35,6 +35,7 @@ Public Class SettingsJobs2Tests
                                    failure = ex
                                End Try
                                If Not f.IsDisposed Then f.Close()
+                               If Not f.IsDisposed AndAlso Not f.Modal Then f.Dispose() ' a close its own check refused
                                main.Close()
                            End Sub
         AddHandler main.Shown, Sub() main.BeginInvoke(New Action(
