@@ -1,7 +1,8 @@
 // Stand-in for Microsoft.Data.SqlClient: SqlConnection. "Initial Catalog" names the SQLite file
 // <catalog>.db in the folder OBNEZO_DB_DIR (default: beside the program). A missing file is made
 // from the T-SQL scripts in the folder OBNEZO_DB_SCHEMA (the repository's db/) when that is set;
-// otherwise opening fails as SQL Server does for a database that is not there.
+// otherwise opening fails as SQL Server does for a database that is not there. The first file made from a
+// folder is kept in memory and copied for the next ones in the same process (the scripts take seconds to run).
 using System;
 using System.Data;
 using System.Data.Common;
@@ -15,6 +16,7 @@ namespace Microsoft.Data.SqlClient
         private string _connectionString = "";
         private SqliteConnection _inner;
         internal SqlTransaction Transaction;
+        private static readonly System.Collections.Generic.Dictionary<string, byte[]> Made = new System.Collections.Generic.Dictionary<string, byte[]>();
 
         static SqlConnection() { TSqlFunctions.Register(); }
 
@@ -66,11 +68,20 @@ namespace Microsoft.Data.SqlClient
             bool create = !File.Exists(file);
             if (create && (string.IsNullOrEmpty(SchemaFolder) || !Directory.Exists(SchemaFolder)))
                 throw new SqlException(4060, "Cannot open database \"" + catalog + "\" requested by the login. The login failed.");
+            if (create && Made.TryGetValue(SchemaFolder, out var made))
+            {
+                File.WriteAllBytes(file, made);
+                create = false;
+            }
             try
             {
                 _inner = new SqliteConnection("Data Source=" + file + ";Version=3;Pooling=False");
                 _inner.Open();
-                if (create) CreateFromScripts();
+                if (create)
+                {
+                    CreateFromScripts();
+                    Made[SchemaFolder] = File.ReadAllBytes(file);
+                }
             }
             catch (SqliteException ex)
             {
