@@ -80,6 +80,66 @@ Public Class RechJobs3Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub F_Rech_CreditNote_TimberPositions_TaxedAtTheForestOwnersRate()
+        ' List Hieb 1, entry 1 (10 fm) bought from forest owner Huber at 60; his flat rate 13 %, the organisation's 20 %.
+        For Each q In {"INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1), (N'13', 13, 2)",
+                       "INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 0, 0, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME, ID_T_MWST) VALUES (N'1', N'Forstbetrieb', 1), (N'100', N'Huber', 2)",
+                       "UPDATE ACL SET ID_ADR = 1 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 2, 1, 60)",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 2, 1, 0)",
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_WALDB', 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' His credit note opened with the node's Bearbeiten; its timber item: the list's entries added in the selection.
+        Dim failure As Exception = Nothing
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_WALDB", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Dim z As New Timer With {.Interval = 100}
+                               AddHandler z.Tick, Sub()
+                                                      Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_IZ_Ribb)().FirstOrDefault(Function(o) o.Visible)
+                                                      If d Is Nothing Then Exit Sub
+                                                      z.Stop()
+                                                      Try
+                                                          Dim tl = CType(M(d, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                                          tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                                                          Click(d, "bbiEinfugenAlles")
+                                                      Catch ex As Exception
+                                                          failure = ex
+                                                      End Try
+                                                      d.Close()
+                                                  End Sub
+                               Try
+                                   z.Start()
+                                   Click(f, "bbiHIZ")
+                               Catch ex As Exception
+                                   failure = ex
+                               Finally
+                                   z.Dispose()
+                               End Try
+                               f.Close()
+                               If f.Visible Then f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the credit note; messages: " & Messages(), failure)
+        ' 10 x 60, linked to the entry; taxed at 13 %, as C_Rech.MakeTaxes wrote it.
+        Assert.Equal("10 60 600", String.Join(" ", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("2|78|600", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, CAST(PREIS AS FLOAT), CAST(PREIS_GRUND AS FLOAT) FROM RECH_MWST WHERE ID_RECH_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("600|678", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF WHERE ID = 1").Rows(0).ItemArray))
+    End Sub
+
     ''' <summary>The invoice journal opened as its node does, the payment node of category pKatAdr focused, every row
     ''' ticked, the schema pXsd chosen, SEPA clicked; the file written (Nothing if none).</summary>
     Private Function Sepa(pKatAdr As Integer, pXsd As String) As String
