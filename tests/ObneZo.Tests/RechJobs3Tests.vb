@@ -23,11 +23,11 @@ Public Class RechJobs3Tests
     End Sub
 
     ''' <summary>Completed offer A-1 (one goods line, a customer) opened with the node's Bearbeiten (F_Angebot), its
-    ''' print item clicked; the offer's templates (ANGB_*.repx) in the test folder. pTemplate: the template's text.</summary>
-    Private Sub AngebotDruck(pTemplate As String)
+    ''' print item clicked; the offer's template (ANGB_*.repx) in the test folder, a layout in code form.</summary>
+    Private Sub AngebotDruck()
         Dim templatesBefore = LanviVo.C_SharedData.PathPrintTempLates
         LanviVo.C_SharedData.PathPrintTempLates = _dir
-        File.WriteAllText(Path.Combine(_dir, "ANGB_Alt.repx"), pTemplate)
+        File.WriteAllText(Path.Combine(_dir, "ANGB_Alt.repx"), "namespace XtraReportSerialization { }")
         ' The report program, and its templates' folder, as the options name them.
         LanviVo.C_Optionen.SetText("PFAD_OLD_DX_REPORT_EXE", GetType(ObneZo_Reports.AppMgr).Assembly.Location)
         LanviVo.C_Optionen.SetText("PFAD_TEMPLATES", _dir)
@@ -67,7 +67,7 @@ Public Class RechJobs3Tests
     Public Sub F_Angebot_Ausdruck_ATemplateInCodeForm_IsPrintedByTheReportProgram()
         Dim saved = Path.Combine(Path.GetTempPath(), "Ixrira") ' where the report program saves its documents
         Dim before = If(Directory.Exists(saved), Directory.GetFiles(saved, "Rep_ANGEBOT_*"), {})
-        AngebotDruck("namespace XtraReportSerialization { }")
+        AngebotDruck()
         Dim made = Assert.Single(Directory.GetFiles(saved, "Rep_ANGEBOT_*").Except(before))
         Try
             ' The report program's document (C_Reports.ReportExe_GenReport) is the offer's PDF, stored with it.
