@@ -20,7 +20,7 @@ Public Class SettingsJobs3Tests
 
     ''' <summary>pOpen runs in a main window as its node's action does; the topmost form shown meanwhile goes to pUser
     ''' (a timer, as the user answers it; what opens a dialog is begun with BeginInvoke).</summary>
-    Private Shared Function Answering(ByVal pOpen As Action(Of Form), ByVal pUser As Action(Of Form)) As Exception
+    Friend Shared Function Answering(ByVal pOpen As Action(Of Form), ByVal pUser As Action(Of Form)) As Exception
         Dim failure As Exception = Nothing, busy As Boolean, started As Date = Now
         Dim main As New DevExpress.XtraBars.Ribbon.RibbonForm()
         Dim t As New Timer With {.Interval = 250}

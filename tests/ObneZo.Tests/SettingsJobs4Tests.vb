@@ -1,0 +1,116 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, opened as the main window opens them
+''' (user 1 of organisation 1) on a fresh stand-in database.
+''' </summary>
+Public Class SettingsJobs4Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-settings4-")
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Return HabJobsTests.Field(Of T)(o, n)
+    End Function
+
+    ''' <summary>From the settings node pNode: the first capture type's fields pTags chosen in order and kept as the
+    ''' default model pName; Übernehmen before a model is chosen is refused. Returns the messages of that refusal.</summary>
+    Private Function SaveFieldModel(ByVal pNode As String, ByVal pTags As String(), ByVal pName As String) As String
+        Dim stage As String = "list", refused As String = ""
+        Dim failure = SettingsJobs3Tests.Answering(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, pNode, False),
+            Sub(d)
+                If TypeOf d Is Global.ObneZo.F_A_HAB_CursorsteuerungN OrElse TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
+                    If stage = "done" Then d.Close() : Exit Sub
+                    If stage <> "list" Then Exit Sub
+                    Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, If(TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder, "gvFolge", "gvCursor")).FocusedRowHandle = 0
+                    stage = "fields"
+                    If TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
+                        d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbBearbeiten").PerformClick()))
+                    Else
+                        d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()))
+                    End If
+                ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "fields" Then
+                    Dim all = Field(Of DevExpress.XtraNavBar.NavBarControl)(d, "nbcFields_Alle")
+                    For Each tag In pTags
+                        all.SelectedLink = all.Groups(0).ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink).First(Function(l) CStr(l.Item.Tag) = tag)
+                        Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbAppendSelected").PerformClick()
+                    Next
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' no model chosen yet: refused
+                    refused = Messages()
+                    stage = "model"
+                    d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiModelle").PerformClick()))
+                ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
+                    stage = "name"
+                    d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick()))
+                ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                    Field(Of Control)(d, "txtEdit").Text = pName
+                    stage = "named"
+                    Field(Of Button)(d, "bOK").PerformClick()
+                ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                    ' The new model's default box ticked, as the user clicks it.
+                    Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(d, "tlModel")
+                    tl.FocusedNode = tl.Nodes(tl.Nodes.Count - 1)
+                    tl.FocusedColumn = Field(Of DevExpress.XtraTreeList.Columns.TreeListColumn)(d, "tlcChkStandard")
+                    tl.ToggleCheckCell(tl.FocusedNode, tl.FocusedColumn)
+                    stage = "chosen"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "chosen" Then
+                    stage = "done"
+                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                End If
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("at " & pNode & ", stage " & stage & "; messages: " & Messages(), failure)
+        Assert.Equal("done", stage)
+        Return refused
+    End Function
+
+    <Fact>
+    Public Sub CursorOrderAndFollowUpFields_SavedFromTheirNodes_TakeEffectInTheTimberEntry()
+        HabJobsTests.MasterRows()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET GLOBAL_MODEL = 1 WHERE ID = 1") ' the user may set a shared model as default
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim refused = SaveFieldModel("CURSORSTEUERUNG", {"ucnLaenge", "ucnDm"}, "Länge zuerst")
+        SaveFieldModel("FOLGEFELDER", {"ucnLaenge"}, "Länge bleibt")
+        Assert.Contains("IN-GL-22", refused.ToUpperInvariant())
+        Assert.Equal("CURSOR_HAB_1 ucnLaenge;ucnDm True|FOLGE_FELDER_HAB_1 ucnLaenge True", String.Join("|", DorlaVex.C_Data.Table("SELECT RELATION, MODEL, STANDART FROM MODELS ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2).ToString)))
+        ' A new timber list's entry: the cursor begins in the length, Enter goes on to the diameter; the next entry keeps the length.
+        Dim first As String = "", onEnter As String = "", kept As String = ""
+        Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim hds = Field(Of Control)(hab, "ucHDS")
+                Dim focused = Function() String.Join(",", {"uchErfassungsart", "ucnLaenge", "ucnDm"}.Where(Function(n) Field(Of Control)(hds, n).ContainsFocus))
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                first = focused()
+                HabJobsTests.Type(Field(Of Object)(hds, "uctLosKopf"), "L1")
+                HabJobsTests.Type(Field(Of Object)(hds, "uctPolter"), "P1")
+                Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
+                HabJobsTests.Type(Field(Of Object)(hds, "ucnLaenge"), "20")
+                Dim te = Field(Of Control)(Field(Of Control)(hds, "ucnLaenge"), "teValue")
+                GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(te, {New KeyEventArgs(Keys.Enter)})
+                onEnter = focused()
+                HabJobsTests.Type(Field(Of Object)(hds, "ucnDm"), "35")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                kept = Field(Of Object)(hds, "ucnLaenge").Value & "|" & Field(Of Object)(hds, "ucnDm").Value
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
+        Assert.Equal("ucnLaenge", first)
+        Assert.Equal("ucnDm", onEnter)
+        Assert.Equal("20,0|", kept) ' the length kept (as the user's culture shows it), the diameter not
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+End Class
