@@ -209,7 +209,7 @@ Public Class AdrJobs4Tests
                                                         Value(uc, "ucnGemarkungAnteil", pShare)
                                                         AdrJobs3Tests.Click(uc, "bbiSpeichern")
                                                         Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGemarkung")
-                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "GEMARKUNG").ToString & ";" & CDec(gv.GetRowCellValue(r, "ANTEIL_PERCENT")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
+                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "GEMARKUNG").ToString & ";" & gv.GetRowCellDisplayText(r, "ANTEIL_PERCENT") & ";" & gv.GetRowCellDisplayText(r, "ANTEIL_REST")))
                                                     End Sub)
         Return listed
     End Function
@@ -217,7 +217,7 @@ Public Class AdrJobs4Tests
     <Fact>
     Public Sub DistrictsTab_ADistrictSavedAndListed()
         Dim shown As String = ""
-        Assert.Equal("Waldau;40", DistrictSaved("40", shown))
+        Assert.Equal("Waldau;" & 0.4.ToString("P2") & ";" & 0.6.ToString("P2"), DistrictSaved("40", shown)) ' the share and the rest as percent
         Assert.True(shown = "", shown)
     End Sub
 
