@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, and the forest sites (M4), opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs4Tests
@@ -111,6 +111,56 @@ Public Class SettingsJobs4Tests
         Assert.Equal("ucnDm", onEnter)
         Assert.Equal("20,0|", kept) ' the length kept (as the user's culture shows it), the diameter not
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Issue 26 M4: the forest sites from their settings node (017 F_A_T_QUASATOR): a new site saved and listed; a second
+    ''' one of the same organisation, owner and unit refused by its duplicate check (UniqueValue, FE-SD-01).</summary>
+    <Fact>
+    Public Sub ForestSites_ANewSiteSavedFromItsNode_ADuplicateRefused()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        Dim listed As Integer, refused As String = "", stillEditing As Boolean
+        Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
+            Sub(f)
+                For Each name In {"Nordhang", "Südhang"}
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                    Field(Of Object)(f, "uctWO1").Value = "12"
+                    Field(Of Object)(f, "uctOrtsname").Value = name
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                Next
+                refused = Messages()
+                stillEditing = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").Enabled
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+                listed = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").DataRowCount
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.True(stillEditing)
+        Assert.Equal(1, listed)
+        Assert.Equal("1 12 Nordhang", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ACL_ORG, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
+    End Sub
+
+    ''' <summary>Issue 26 M4: a forest site the test makes, changed (Bearbeiten, Speichern) and deleted (Löschen, confirmed) from
+    ''' its settings node.</summary>
+    <Fact>
+    Public Sub ForestSites_ASiteChangedAndDeletedFromItsNode()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, ORTSNAME) VALUES (1, N'7', N'Altholz')")
+        Dim changed As String = ""
+        Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
+            Sub(f)
+                Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").FocusedRowHandle = 0
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Field(Of Object)(f, "uctOrtsname").Value = "Jungholz"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                changed = CStr(DorlaVex.C_Data.Table("SELECT ORTSNAME FROM T_QUASATOR").Rows(0)(0))
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiLoschen").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
+        Assert.Equal("Jungholz", changed)
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM T_QUASATOR").Rows(0)(0)))
     End Sub
 
 End Class
