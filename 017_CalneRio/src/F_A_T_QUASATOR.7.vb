@@ -1,5 +1,4 @@
 Imports DevExpress.XtraBars
-Imports GMap.NET
 Imports LanviVo
 Imports DorlaVex
 Imports ZenroRa
@@ -7,8 +6,8 @@ Imports ZenroRa
 Partial Public Class F_A_T_QUASATOR
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    ' The ribbon items' handlers that no piece held: edit, save, cancel, delete, copy, close, pick, the map's drawing
-    ' tools and the removal of a site's areas (as F_A_T_GEMARKUNG and the other catalogue forms of this part).
+    ' The ribbon items' handlers that no piece held: edit, save, cancel, delete, copy, close, pick and the removal of a
+    ' site's areas (as F_A_T_GEMARKUNG and the other catalogue forms of this part).
 
     Private Sub bbiBearbeiten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiBearbeiten.ItemClick
         EnableButtons(False)
@@ -199,38 +198,6 @@ Partial Public Class F_A_T_QUASATOR
             End Try
             RefreshGrid(intID)
         End If
-    End Sub
-
-    ''' <summary>
-    ''' The map's drawing tools: what is drawn in F_GMapAddGeo is stored for the focused site (SaveGeoData).
-    ''' </summary>
-    Private Sub AddGeo(pGeoTyp As String)
-        If gvQuasator.FocusedRowHandle < 0 Then Exit Sub
-
-        Dim intID As Integer = CInt(gvQuasator.GetDataRow(gvQuasator.FocusedRowHandle)("ID"))
-        Dim ff As New F_GMapAddGeo(pGeoTyp)
-        Dim InList As List(Of C_GmapPoint) = ff.Run(MapControl.Position, CInt(MapControl.Zoom), C_Map.CopyOverlay(gOverlay))
-        ff.Dispose()
-        If InList.Count > 0 Then
-            SaveGeoData(intID, pGeoTyp, InList)
-            If pGeoTyp = "POLYGON" Then MapControl.ZoomAndCenterPoints(InList.Select(Function(p) New PointLatLng(p.Latitude, p.Longtitude)).ToList)
-        End If
-    End Sub
-
-    Private Sub bbiAddPOI_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPOI.ItemClick
-        AddGeo("POINT")
-    End Sub
-
-    Private Sub bbiAddText_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddText.ItemClick
-        AddGeo("TEXT")
-    End Sub
-
-    Private Sub bbiAddLine_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddLine.ItemClick
-        AddGeo("LINE")
-    End Sub
-
-    Private Sub bbiAddPolygon_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPolygon.ItemClick
-        AddGeo("POLYGON")
     End Sub
 
 End Class

@@ -141,26 +141,37 @@ Public Class SettingsJobs4Tests
         Assert.Equal("1 12 Nordhang", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ACL_ORG, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
-    ''' <summary>Issue 26 M4: a forest site the test makes, changed (Bearbeiten, Speichern) and deleted (Löschen, confirmed) from
-    ''' its settings node.</summary>
+    ''' <summary>Issue 26 M4: a forest site the test makes, with one map area, from its settings node: its areas removed
+    ''' (bbiFlaecheDel), changed (Bearbeiten, Speichern), copied under another unit, and deleted (Löschen); the copy stays.</summary>
     <Fact>
-    Public Sub ForestSites_ASiteChangedAndDeletedFromItsNode()
+    Public Sub ForestSites_ASiteChangedCopiedAndDeletedFromItsNode_ItsAreasRemoved()
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, ORTSNAME) VALUES (1, N'7', N'Altholz')")
-        Dim changed As String = ""
+        For Each q In {"INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, ORTSNAME) VALUES (1, N'7', N'Altholz')",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES ('POLYGON ((10 20, 30 20, 30 40, 10 40, 10 20))')",
+                       "INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim areas As Integer = -1
         Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
             Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
             Sub(f)
-                Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").FocusedRowHandle = 0
-                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator")
+                Dim click = Sub(n As String) Field(Of DevExpress.XtraBars.BarItem)(f, n).PerformClick()
+                gv.FocusedRowHandle = 0
+                click("bbiFlaecheDel")
+                areas = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM T_QUASATOR_GEO").Rows(0)(0)) + CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0))
+                click("bbiBearbeiten")
                 Field(Of Object)(f, "uctOrtsname").Value = "Jungholz"
-                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
-                changed = CStr(DorlaVex.C_Data.Table("SELECT ORTSNAME FROM T_QUASATOR").Rows(0)(0))
-                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiLoschen").PerformClick()
+                click("bbiSpeichern")
+                click("bbiCopy")
+                Field(Of Object)(f, "uctWO1").Value = "8"
+                click("bbiSpeichern")
+                gv.FocusedRowHandle = 0
+                click("bbiLoschen")
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
-        Assert.Equal("Jungholz", changed)
-        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM T_QUASATOR").Rows(0)(0)))
+        Assert.Equal(0, areas)
+        Assert.Equal("2 8 Jungholz", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
 End Class
