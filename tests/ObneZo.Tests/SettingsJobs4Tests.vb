@@ -174,4 +174,45 @@ Public Class SettingsJobs4Tests
         Assert.Equal("2 8 Jungholz", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
+    ''' <summary>Issue 26 M4: the forest site picked (bbiAuswahl) in the window a new timber entry's site picker opens
+    ''' (ucHabHDS, RunHelp): the entry takes the site.</summary>
+    <Fact>
+    Public Sub ForestSites_ASitePickedForATimberEntry()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the picker's map
+        HabJobsTests.MasterRows()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, WO_KURZ, WO_LANG) VALUES (1, N'7', N'A7', N'Altholz')")
+        Dim picked As String = "", pickFailure As String = ""
+        Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                Dim picker = Field(Of ObraBex.WfpHelpEdit)(Field(Of Control)(hab, "ucHDS"), "uchQuasator")
+                Dim t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       Dim w = Application.OpenForms.OfType(Of CalneRio.F_A_T_QUASATOR)().FirstOrDefault(Function(x) x.Visible)
+                                       If w Is Nothing Then Exit Sub
+                                       t.Stop()
+                                       Try
+                                           Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(w, "gvQuasator").FocusedRowHandle = 0
+                                           Field(Of DevExpress.XtraBars.BarItem)(w, "bbiAuswahl").PerformClick()
+                                       Catch ex As Exception
+                                           pickFailure = ex.ToString
+                                       End Try
+                                       If w.Visible Then w.Close()
+                                   End Sub
+                t.Start()
+                GetType(ObraBex.WfpHelpEdit).GetMethod("PressCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picker, Nothing)
+                t.Dispose()
+                picked = picker.ValueID & " " & picker.Value
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiAbbrechen").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
+        Assert.Equal("", pickFailure)
+        Assert.Equal("1 A7", picked)
+    End Sub
+
 End Class
