@@ -18,7 +18,7 @@ Partial Public Class F_A_T_QUASATOR
     End Sub
 
     ''' <summary>
-    ''' A copy of the focused site under the next free number; its fields stay as they are to be changed.
+    ''' A copy of the focused site under the next free number: its fields are kept, to be changed before it is saved.
     ''' </summary>
     Private Sub bbiCopy_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiCopy.ItemClick
         If gvQuasator.FocusedRowHandle < 0 Then Exit Sub
