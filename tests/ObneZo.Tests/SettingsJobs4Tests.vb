@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, opened as the main window opens them
+''' Issue 26, further: the timber entry's cursor order and follow-up fields, and the forest sites (M4), opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs4Tests
@@ -111,6 +111,108 @@ Public Class SettingsJobs4Tests
         Assert.Equal("ucnDm", onEnter)
         Assert.Equal("20,0|", kept) ' the length kept (as the user's culture shows it), the diameter not
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Issue 26 M4: the forest sites from their settings node (017 F_A_T_QUASATOR): a new site saved and listed; a second
+    ''' one of the same organisation, owner and unit refused by its duplicate check (UniqueValue, FE-SD-01).</summary>
+    <Fact>
+    Public Sub ForestSites_ANewSiteSavedFromItsNode_ADuplicateRefused()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        Dim listed As Integer, refused As String = "", stillEditing As Boolean
+        Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
+            Sub(f)
+                For Each name In {"Nordhang", "Südhang"}
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                    Field(Of Object)(f, "uctWO1").Value = "12"
+                    Field(Of Object)(f, "uctOrtsname").Value = name
+                    Messages()
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                Next
+                refused = Messages()
+                stillEditing = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").Enabled
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+                listed = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").DataRowCount
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.True(stillEditing)
+        Assert.Equal(1, listed)
+        Assert.Equal("1 12 Nordhang", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ACL_ORG, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
+    End Sub
+
+    ''' <summary>Issue 26 M4: a forest site the test makes, with one map area, from its settings node: its areas removed
+    ''' (bbiFlaecheDel), changed (Bearbeiten, Speichern), copied under another unit, and deleted (Löschen); the copy stays.</summary>
+    <Fact>
+    Public Sub ForestSites_ASiteChangedCopiedAndDeletedFromItsNode_ItsAreasRemoved()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        For Each q In {"INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, ORTSNAME) VALUES (1, N'7', N'Altholz')",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES ('POLYGON ((10 20, 30 20, 30 40, 10 40, 10 20))')",
+                       "INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim areas As Integer = -1
+        Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
+            Sub(f)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator")
+                Dim click = Sub(n As String) Field(Of DevExpress.XtraBars.BarItem)(f, n).PerformClick()
+                gv.FocusedRowHandle = 0
+                click("bbiFlaecheDel")
+                areas = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM T_QUASATOR_GEO").Rows(0)(0)) + CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0))
+                click("bbiBearbeiten")
+                Field(Of Object)(f, "uctOrtsname").Value = "Jungholz"
+                click("bbiSpeichern")
+                click("bbiCopy")
+                Field(Of Object)(f, "uctWO1").Value = "8"
+                click("bbiSpeichern")
+                gv.FocusedRowHandle = 0
+                click("bbiLoschen")
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
+        Assert.Equal(0, areas)
+        Assert.Equal("2 8 Jungholz", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
+    End Sub
+
+    ''' <summary>Issue 26 M4: the forest site picked (bbiAuswahl) in the window a new timber entry's site picker opens
+    ''' (ucHabHDS, RunHelp): the entry takes the site.</summary>
+    <Fact>
+    Public Sub ForestSites_ASitePickedForATimberEntry()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the picker's map
+        HabJobsTests.MasterRows()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, WO_KURZ, WO_LANG) VALUES (1, N'7', N'A7', N'Altholz')")
+        Dim picked As String = "", pickFailure As String = ""
+        Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                Dim picker = Field(Of ObraBex.WfpHelpEdit)(Field(Of Control)(hab, "ucHDS"), "uchQuasator")
+                Dim t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       Dim w = Application.OpenForms.OfType(Of CalneRio.F_A_T_QUASATOR)().FirstOrDefault(Function(x) x.Visible)
+                                       If w Is Nothing Then Exit Sub
+                                       t.Stop()
+                                       Try
+                                           Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(w, "gvQuasator").FocusedRowHandle = 0
+                                           Field(Of DevExpress.XtraBars.BarItem)(w, "bbiAuswahl").PerformClick()
+                                       Catch ex As Exception
+                                           pickFailure = ex.ToString
+                                       End Try
+                                       If w.Visible Then w.Close()
+                                   End Sub
+                t.Start()
+                GetType(ObraBex.WfpHelpEdit).GetMethod("PressCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picker, Nothing)
+                t.Dispose()
+                picked = picker.ValueID & " " & picker.Value
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiAbbrechen").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
+        Assert.Equal("", pickFailure)
+        Assert.Equal("1 A7", picked)
     End Sub
 
 End Class
