@@ -375,6 +375,7 @@ Partial Public Class C_Gen_HAB
         builder.AddColumn(388, "HAB.ABFRACHTUNGS_ORT").WithLocStringIds("4575").WithCaptionGroup(g2293).ForceAddSuffix().WithJoin(" LEFT JOIN HAB ON HAB.ID_HAB_KOPF = HAB_KOPF.ID ").Build()
         builder.AddColumn(389, "VERTRAG_WB_HAB.NUMMER").WithLocStringIds("729").WithCaptionGroup(g2288).ForceAddSuffix().DependsOn(2).WithJoin(" LEFT JOIN VERTRAG_KOPF VERTRAG_WB_HAB ON VERTRAG_WB_HAB.ID = HAB_KOPF_DEF.ID_VERTRAG_KOPF_WB").Build()
         builder.AddColumn(390, "VERTRAG_WB_LOS.NUMMER").WithLocStringIds("729").WithCaptionGroup(g2290).ForceAddSuffix().DependsOn(90).WithJoin(" LEFT JOIN VERTRAG_KOPF VERTRAG_WB_LOS ON VERTRAG_WB_LOS.ID = HAB_LOS_KOPF.ID_VERTRAG_KOPF_WB").Build()
+        builder.AddColumn(391, "").DependsOn(39).WithJoin(" LEFT JOIN HAB_EUDR_KOPF ON HAB_EUDR_KOPF.ID_HAB = HAB.ID").Build()
         builder.AddColumn(400, "").DependsOn(39).WithJoin(" LEFT JOIN (SELECT BM_HAB.ID_HAB,MAX(BM_HAB.ID_BM_KOPF) AS ID_BM_KOPF FROM BM_HAB GROUP BY BM_HAB.ID_HAB) BK ON BK.ID_HAB = HAB.ID LEFT JOIN BM_KOPF ON BM_KOPF.ID = BK.ID_BM_KOPF").Build()
         builder.AddColumn(402, "BM_KOPF.NAME").WithLocStringIds("1851").DependsOn(39).WithJoin(" LEFT JOIN (SELECT BM_HAB.ID_HAB,MAX(BM_HAB.ID_BM_KOPF) AS ID_BM_KOPF FROM BM_HAB GROUP BY BM_HAB.ID_HAB) BK ON BK.ID_HAB = HAB.ID LEFT JOIN BM_KOPF ON BM_KOPF.ID = BK.ID_BM_KOPF").Build()
         builder.AddColumn(403, "BM_ACL.KURZ").WithLocStringIds("90").DependsOn(400).WithJoin(" LEFT JOIN ACL BM_ACL ON BM_ACL.ID = BM_KOPF.ID_ACL ").Build()

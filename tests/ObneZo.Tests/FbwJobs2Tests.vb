@@ -76,8 +76,7 @@ Public Class FbwJobs2Tests
 
     ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.</summary>
     Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
-        ' The statement's page of timber entries shows the project's own box "Fehler in Datasource [HAB]" (the HAB list has no
-        ' column 391 to join HAB_EUDR_KOPF); it is answered with OK as a user does. Any other such box fails the test.
+        ' A box of the project's own (ucMssgBox) is answered with OK as a user does, and fails the test.
         Dim boxes As New List(Of String)
         Dim box As New Timer With {.Interval = 200}
         AddHandler box.Tick, Sub()
@@ -100,7 +99,7 @@ Public Class FbwJobs2Tests
         box.Dispose()
         Dim failure = failed()
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.All(boxes, Sub(x) Assert.StartsWith("Fehler in Datasource [HAB]", x))
+        Assert.Empty(boxes)
     End Sub
 
     ''' <summary>The EUDR node's Neu: the statement's own (not a represented operator's) picked in F_EUDR_Neu, then the new

@@ -1,0 +1,87 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25 (EUDR and measures), further: the EUDR statement's timber-entries page and the measure's other pages, opened as
+''' the main window opens them, behind the licence check, on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class FbwJobs3Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("fbw-jobs3-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.
+    ''' A box of the program's own (ucMssgBox) fails the test.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim boxes As New List(Of String), failure As Exception = Nothing, returned As Boolean
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
+                                       boxes.Add(M(b, "LabelControl1").Text)
+                                       b.Close()
+                                   Next
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                   If f Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   Try
+                                       pSteps(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   Try
+                                       f.Close()
+                                   Catch ex As Exception
+                                       If failure Is Nothing Then failure = ex
+                                   End Try
+                                   If f.Visible Then f.Dispose()
+                                   If returned Then Application.ExitThread()
+                               End Sub
+        timer.Start()
+        Try
+            pOpen()
+            returned = True
+            If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
+        Finally
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub F_EUDR_TimberEntriesPage_ListsTheStatementsEntries()
+        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
+            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-3', 1, 1, 1)",
+            "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Schlag 1', 1), (N'Schlag 2', 1)",
+            "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+            "INSERT INTO HAB (ID_HAB_KOPF, KUBATUR) VALUES (1, 12.5), (2, 7.5)",
+            "INSERT INTO HAB_EUDR_KOPF (ID_EUDR_KOPF, ID_HAB) VALUES (1, 2)")
+        InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
+                                   Sub(f)
+                                       Dim t = CType(M(M(f, "ucDataHab"), "gcData").DataSource, DataTable)
+                                       Assert.True(1 = t.Rows.Count, Messages())
+                                       Assert.Equal(2, CInt(t.Rows(0)(0)))
+                                   End Sub)
+    End Sub
+
+End Class
