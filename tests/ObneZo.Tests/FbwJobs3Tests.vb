@@ -84,4 +84,35 @@ Public Class FbwJobs3Tests
                                    End Sub)
     End Sub
 
+    ''' <summary>Measures of three kinds (harvest, planting, bark beetle), made by the test; their ids 1 to 3.</summary>
+    Private Shared ReadOnly Kinds As String()() = {
+        New String() {"OBRINO_HOLZEINSCHLAG", "ucnHeMasseSoll", "OBRINO_PLAN_HOLZEINSCHLAG"},
+        New String() {"OBRINO_PFLANZUNG", "ucnPflanzMasseSoll", "OBRINO_PLAN_PFLANZUNG"},
+        New String() {"OBRINO_KAEFER", "ucnKaferMasseSoll", "OBRINO_PLAN_KAEFER"}}
+
+    Private Shared Sub ThreeMeasures()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES " &
+            "(N'HE', N'Holzeinschlag', 1, 0, 0, 0, 0), (N'PZ', N'Pflanzung', 0, 0, 1, 0, 0), (N'KF', N'Käferbekämpfung', 0, 0, 0, 1, 0)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES " &
+            "(N'HE-Nord', 1, 1, 1, GETDATE()), (N'PZ-Nord', 2, 1, 1, GETDATE()), (N'KF-Nord', 3, 1, 1, GETDATE())")
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_PlanPage_HarvestPlantingAndBeetlePlansSaved()
+        ThreeMeasures()
+        For i = 1 To 3
+            Dim k = Kinds(i - 1)
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
+                                                      Sub(f)
+                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpPlan")
+                                                          Click(f, "bbiBearbeiten")
+                                                          M(CType(M(f, "xtpPlan"), Control).Controls(0), k(1)).Value = 10D + i
+                                                          Click(f, "bbiSpeichern")
+                                                      End Sub)
+            Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, MASSE_SOLL FROM " & k(2))
+            Assert.True(1 = r.Rows.Count, k(2) & ": " & Messages())
+            Assert.Equal(i & "|" & (10 + i), r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0"))
+        Next
+    End Sub
+
 End Class
