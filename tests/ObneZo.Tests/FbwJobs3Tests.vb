@@ -115,4 +115,21 @@ Public Class FbwJobs3Tests
         Next
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_ExecutionPage_OtherMeasuresExecutionSaved()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                      Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0)
+                                                      Click(f, "bbiBearbeiten")
+                                                      M(CType(M(v, "xtpPlan"), Control).Controls(0), "ucnSonstAufwandIst").Value = 9.5D
+                                                      Click(f, "bbiSpeichern")
+                                                  End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, AUFWAND_IST FROM OBRINO_VOLLZUG_SONSTIGE")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("1|9.5", r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
 End Class
