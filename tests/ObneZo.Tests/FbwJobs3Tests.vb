@@ -132,4 +132,32 @@ Public Class FbwJobs3Tests
         Assert.Equal("1|9.5", r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_OrdersPage_AnOrderPickedIsListed()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
+                                  h.DialogResult = DialogResult.OK
+                              End Sub
+        Try
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+                                                      Sub(f)
+                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainAuftrag")
+                                                          pick.Start()
+                                                          Click(f, "bbiAddAuftrag")
+                                                          Dim t = CType(M(CType(M(f, "xtpMainAuftrag"), Control).Controls(0), "gcAuftrag").DataSource, DataTable)
+                                                          Assert.True(1 = t.Rows.Count, Messages())
+                                                          Assert.Equal("A-1", t.Rows(0)("NUMMER"))
+                                                      End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+    End Sub
+
 End Class
