@@ -31,15 +31,17 @@ Public Class FbwJobs3Tests
     End Sub
 
     ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.
-    ''' A box of the program's own (ucMssgBox) fails the test.</summary>
+    ''' A box of the program's own (ucMssgBox) is answered with OK as a user does, and fails the test.</summary>
     Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
         Dim boxes As New List(Of String), failure As Exception = Nothing, returned As Boolean
-        Dim timer As New Timer With {.Interval = 150}
+        Dim box As New Timer With {.Interval = 150}, timer As New Timer With {.Interval = 150}
+        AddHandler box.Tick, Sub()
+                                 For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
+                                     boxes.Add(M(b, "LabelControl1").Text)
+                                     b.Close()
+                                 Next
+                             End Sub
         AddHandler timer.Tick, Sub()
-                                   For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
-                                       boxes.Add(M(b, "LabelControl1").Text)
-                                       b.Close()
-                                   Next
                                    Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
                                    If f Is Nothing Then Exit Sub
                                    timer.Stop()
@@ -56,12 +58,14 @@ Public Class FbwJobs3Tests
                                    If f.Visible Then f.Dispose()
                                    If returned Then Application.ExitThread()
                                End Sub
+        box.Start()
         timer.Start()
         Try
             pOpen()
             returned = True
             If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
         Finally
+            box.Dispose()
             timer.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
@@ -158,6 +162,26 @@ Public Class FbwJobs3Tests
         Finally
             pick.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_WorkOrdersPage_NewOrderSaved_ANameInUseRefused()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())",
+            "INSERT INTO OBRINO_AA_KOPF (ID_OBRINO_KOPF, NAME) VALUES (1, N'AA-1')")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainArbeitsauftrag")
+                                                      Dim a = CType(M(f, "xtpMainArbeitsauftrag"), Control).Controls(0)
+                                                      Click(f, "bbiNeu")
+                                                      M(a, "uctAuftragName").Value = "AA-1"
+                                                      Click(f, "bbiSpeichern")
+                                                      Assert.Contains("FE-MP-01", Messages())
+                                                      M(a, "uctAuftragName").Value = "AA-2"
+                                                      Click(f, "bbiSpeichern")
+                                                      Assert.Contains("FE-MP-08", Messages()) ' saved; no print template for the order in a fresh installation
+                                                  End Sub)
+        Assert.Equal({"1|AA-1", "1|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
     End Sub
 
 End Class
