@@ -184,4 +184,36 @@ Public Class FbwJobs3Tests
         Assert.Equal({"1|AA-1", "1|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_DocumentsPage_AFileAddedIsListed()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())")
+        Dim file As String = IO.Path.Combine(_dir, "Zaunplan.txt")
+        IO.File.WriteAllText(file, "Zaun 120 m")
+        ' The open dialog answered with the test's file, as its Open button leaves it.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                                  If d Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim o = M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
+                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                  d.DialogResult = DialogResult.OK
+                              End Sub
+        Try
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+                                                      Sub(f)
+                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpDokumente")
+                                                          pick.Start()
+                                                          Click(f, "bbiDocNeu")
+                                                          Dim t = CType(M(M(f, "ucDokumente"), "gcDoc").DataSource, DataTable)
+                                                          Assert.True(1 = t.Rows.Count, Messages())
+                                                          Assert.Equal("Zaunplan.txt", t.Rows(0)("DOKUMENT"))
+                                                      End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+    End Sub
+
 End Class
