@@ -216,4 +216,20 @@ Public Class FbwJobs3Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_HarvestExecutionPage_ListsTheMeasuresTimberEntries()
+        ThreeMeasures()
+        Sql("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb Nord', 1)",
+            "INSERT INTO HAB (ID_HAB_KOPF, ID_OBRINO_KOPF, STK, KUBATUR) VALUES (1, 1, 10, 12.5), (1, 1, 6, 7.5), (1, 2, 3, 3.0), (1, NULL, 1, 1.0)")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_HOLZEINSCHLAG", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                      Dim p = CType(M(CType(M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
+                                                      Dim t = CType(M(M(p, "ucGridHolzlisten"), "gcHolzlisten").DataSource, DataTable)
+                                                      Assert.True(1 = t.Rows.Count, Messages())
+                                                      Assert.Equal("Hieb Nord|16|20", t.Rows(0)("LISTE") & "|" & t.Rows(0)("STK") & "|" & CDec(t.Rows(0)("KUBATUR")).ToString("0"))
+                                                      Assert.Equal(20D, M(M(p, "ucGridHolzlisten"), "Kubatur"))
+                                                  End Sub)
+    End Sub
+
 End Class
