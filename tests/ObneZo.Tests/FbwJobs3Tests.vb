@@ -88,22 +88,26 @@ Public Class FbwJobs3Tests
                                    End Sub)
     End Sub
 
-    ''' <summary>Measures of three kinds (harvest, planting, bark beetle), made by the test; their ids 1 to 3.</summary>
+    ''' <summary>Measures of five kinds (harvest, planting, bark beetle, care, other), made by the test; their ids 1 to 5. Each kind:
+    ''' its node, its plan's mass field and table, its execution's effort field and table.</summary>
     Private Shared ReadOnly Kinds As String()() = {
-        New String() {"OBRINO_HOLZEINSCHLAG", "ucnHeMasseSoll", "OBRINO_PLAN_HOLZEINSCHLAG"},
-        New String() {"OBRINO_PFLANZUNG", "ucnPflanzMasseSoll", "OBRINO_PLAN_PFLANZUNG"},
-        New String() {"OBRINO_KAEFER", "ucnKaferMasseSoll", "OBRINO_PLAN_KAEFER"}}
+        New String() {"OBRINO_HOLZEINSCHLAG", "ucnHeMasseSoll", "OBRINO_PLAN_HOLZEINSCHLAG", "ucnHeAufwandIst", "OBRINO_VOLLZUG_HOLZEINSCHLAG"},
+        New String() {"OBRINO_PFLANZUNG", "ucnPflanzMasseSoll", "OBRINO_PLAN_PFLANZUNG", "ucnPflanzAufwandIst", "OBRINO_VOLLZUG_PFLANZUNG"},
+        New String() {"OBRINO_KAEFER", "ucnKaferMasseSoll", "OBRINO_PLAN_KAEFER", "ucnKaferAufwandIst", "OBRINO_VOLLZUG_KAEFER"},
+        New String() {"OBRINO_PFLEGE", "", "", "ucnPflegeAufwandIst", "OBRINO_VOLLZUG_PFLEGE"},
+        New String() {"OBRINO_SONSTIGES", "", "", "ucnSonstAufwandIst", "OBRINO_VOLLZUG_SONSTIGE"}}
 
-    Private Shared Sub ThreeMeasures()
-        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES " &
-            "(N'HE', N'Holzeinschlag', 1, 0, 0, 0, 0), (N'PZ', N'Pflanzung', 0, 0, 1, 0, 0), (N'KF', N'Käferbekämpfung', 0, 0, 0, 1, 0)",
-            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES " &
-            "(N'HE-Nord', 1, 1, 1, GETDATE()), (N'PZ-Nord', 2, 1, 1, GETDATE()), (N'KF-Nord', 3, 1, 1, GETDATE())")
+    Private Shared Sub FiveMeasures()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLANZUNG, IST_KAEFER, IST_PFLEGE, IST_SONSTIGES) VALUES " &
+            "(N'HE', N'Holzeinschlag', 1, 0, 0, 0, 0), (N'PZ', N'Pflanzung', 0, 1, 0, 0, 0), (N'KF', N'Käferbekämpfung', 0, 0, 1, 0, 0), " &
+            "(N'JP', N'Jungbestandspflege', 0, 0, 0, 1, 0), (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'HE-Nord', 1, 1, 1, GETDATE()), " &
+            "(N'PZ-Nord', 2, 1, 1, GETDATE()), (N'KF-Nord', 3, 1, 1, GETDATE()), (N'JP-Nord', 4, 1, 1, GETDATE()), (N'ZB-Ost', 5, 1, 1, GETDATE())")
     End Sub
 
     <Fact>
     Public Sub F_OBRINO_Massnahme_PlanPage_HarvestPlantingAndBeetlePlansSaved()
-        ThreeMeasures()
+        FiveMeasures()
         For i = 1 To 3
             Dim k = Kinds(i - 1)
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
@@ -120,27 +124,28 @@ Public Class FbwJobs3Tests
     End Sub
 
     <Fact>
-    Public Sub F_OBRINO_Massnahme_ExecutionPage_OtherMeasuresExecutionSaved()
-        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
-            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())")
-        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
-                                                  Sub(f)
-                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
-                                                      Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0)
-                                                      Click(f, "bbiBearbeiten")
-                                                      M(CType(M(v, "xtpPlan"), Control).Controls(0), "ucnSonstAufwandIst").Value = 9.5D
-                                                      Click(f, "bbiSpeichern")
-                                                  End Sub)
-        Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, AUFWAND_IST FROM OBRINO_VOLLZUG_SONSTIGE")
-        Assert.True(1 = r.Rows.Count, Messages())
-        Assert.Equal("1|9.5", r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
+    Public Sub F_OBRINO_Massnahme_ExecutionPage_EachKindsExecutionSaved()
+        FiveMeasures()
+        For i = 1 To 5
+            Dim k = Kinds(i - 1)
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
+                                                      Sub(f)
+                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                          Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0)
+                                                          Click(f, "bbiBearbeiten")
+                                                          M(CType(M(v, "xtpPlan"), Control).Controls(0), k(3)).Value = 5D + i
+                                                          Click(f, "bbiSpeichern")
+                                                      End Sub)
+            Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, AUFWAND_IST FROM " & k(4))
+            Assert.True(1 = r.Rows.Count, k(4) & ": " & Messages())
+            Assert.Equal(i & "|" & (5 + i), r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0"))
+        Next
     End Sub
 
     <Fact>
     Public Sub F_OBRINO_Massnahme_OrdersPage_AnOrderPickedIsListed()
-        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
-            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())",
-            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
+        FiveMeasures()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
@@ -150,7 +155,7 @@ Public Class FbwJobs3Tests
                                   h.DialogResult = DialogResult.OK
                               End Sub
         Try
-            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
                                                           M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainAuftrag")
                                                           pick.Start()
@@ -166,10 +171,9 @@ Public Class FbwJobs3Tests
 
     <Fact>
     Public Sub F_OBRINO_Massnahme_WorkOrdersPage_NewOrderSaved_ANameInUseRefused()
-        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
-            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())",
-            "INSERT INTO OBRINO_AA_KOPF (ID_OBRINO_KOPF, NAME) VALUES (1, N'AA-1')")
-        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+        FiveMeasures()
+        Sql("INSERT INTO OBRINO_AA_KOPF (ID_OBRINO_KOPF, NAME) VALUES (5, N'AA-1')")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                   Sub(f)
                                                       M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainArbeitsauftrag")
                                                       Dim a = CType(M(f, "xtpMainArbeitsauftrag"), Control).Controls(0)
@@ -181,13 +185,12 @@ Public Class FbwJobs3Tests
                                                       Click(f, "bbiSpeichern")
                                                       Assert.Contains("FE-MP-08", Messages()) ' saved; no print template for the order in a fresh installation
                                                   End Sub)
-        Assert.Equal({"1|AA-1", "1|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
+        Assert.Equal({"5|AA-1", "5|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
     End Sub
 
     <Fact>
     Public Sub F_OBRINO_Massnahme_DocumentsPage_AFileAddedIsListed()
-        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
-            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'ZB-Ost', 1, 1, 1, GETDATE())")
+        FiveMeasures()
         Dim file As String = IO.Path.Combine(_dir, "Zaunplan.txt")
         IO.File.WriteAllText(file, "Zaun 120 m")
         ' The open dialog answered with the test's file, as its Open button leaves it.
@@ -202,7 +205,7 @@ Public Class FbwJobs3Tests
                                   d.DialogResult = DialogResult.OK
                               End Sub
         Try
-            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 1, False),
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
                                                           M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpDokumente")
                                                           pick.Start()
@@ -218,7 +221,7 @@ Public Class FbwJobs3Tests
 
     <Fact>
     Public Sub F_OBRINO_Massnahme_HarvestExecutionPage_ListsTheMeasuresTimberEntries()
-        ThreeMeasures()
+        FiveMeasures()
         Sql("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb Nord', 1)",
             "INSERT INTO HAB (ID_HAB_KOPF, ID_OBRINO_KOPF, STK, KUBATUR) VALUES (1, 1, 10, 12.5), (1, 1, 6, 7.5), (1, 2, 3, 3.0), (1, NULL, 1, 1.0)")
         InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_HOLZEINSCHLAG", 1, False),
