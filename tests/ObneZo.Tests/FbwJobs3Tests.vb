@@ -1,0 +1,238 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25 (EUDR and measures), further: the EUDR statement's timber-entries page and the measure's other pages, opened as
+''' the main window opens them, behind the licence check, on rows the tests make, on a fresh stand-in database.
+''' </summary>
+Public Class FbwJobs3Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("fbw-jobs3-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    Private Shared Sub Sql(ParamArray s() As String)
+        For Each x In s
+            DorlaVex.C_Data.ExecuteSQL(x)
+        Next
+    End Sub
+
+    ''' <summary>pOpen opens a form of type T (as the main window does); pSteps runs on it once it is shown, then it is closed.
+    ''' A box of the program's own (ucMssgBox) is answered with OK as a user does, and fails the test.</summary>
+    Private Sub InForm(Of T As Form)(pOpen As Action, pSteps As Action(Of T))
+        Dim boxes As New List(Of String), failure As Exception = Nothing, returned As Boolean
+        Dim box As New Timer With {.Interval = 150}, timer As New Timer With {.Interval = 150}
+        AddHandler box.Tick, Sub()
+                                 For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
+                                     boxes.Add(M(b, "LabelControl1").Text)
+                                     b.Close()
+                                 Next
+                             End Sub
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                   If f Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   Try
+                                       pSteps(f)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                                   Try
+                                       f.Close()
+                                   Catch ex As Exception
+                                       If failure Is Nothing Then failure = ex
+                                   End Try
+                                   If f.Visible Then f.Dispose()
+                                   If returned Then Application.ExitThread()
+                               End Sub
+        box.Start()
+        timer.Start()
+        Try
+            pOpen()
+            returned = True
+            If Application.OpenForms.OfType(Of T)().Any() Then Application.Run()
+        Finally
+            box.Dispose()
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub F_EUDR_TimberEntriesPage_ListsTheStatementsEntries()
+        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
+            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-3', 1, 1, 1)",
+            "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Schlag 1', 1), (N'Schlag 2', 1)",
+            "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+            "INSERT INTO HAB (ID_HAB_KOPF, KUBATUR) VALUES (1, 12.5), (2, 7.5)",
+            "INSERT INTO HAB_EUDR_KOPF (ID_EUDR_KOPF, ID_HAB) VALUES (1, 2)")
+        InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
+                                   Sub(f)
+                                       Dim t = CType(M(M(f, "ucDataHab"), "gcData").DataSource, DataTable)
+                                       Assert.True(1 = t.Rows.Count, Messages())
+                                       Assert.Equal(2, CInt(t.Rows(0)(0)))
+                                   End Sub)
+    End Sub
+
+    ''' <summary>Measures of five kinds (harvest, planting, bark beetle, care, other), made by the test; their ids 1 to 5. Each kind:
+    ''' its node, its plan's mass field and table, its execution's effort field and table.</summary>
+    Private Shared ReadOnly Kinds As String()() = {
+        New String() {"OBRINO_HOLZEINSCHLAG", "ucnHeMasseSoll", "OBRINO_PLAN_HOLZEINSCHLAG", "ucnHeAufwandIst", "OBRINO_VOLLZUG_HOLZEINSCHLAG"},
+        New String() {"OBRINO_PFLANZUNG", "ucnPflanzMasseSoll", "OBRINO_PLAN_PFLANZUNG", "ucnPflanzAufwandIst", "OBRINO_VOLLZUG_PFLANZUNG"},
+        New String() {"OBRINO_KAEFER", "ucnKaferMasseSoll", "OBRINO_PLAN_KAEFER", "ucnKaferAufwandIst", "OBRINO_VOLLZUG_KAEFER"},
+        New String() {"OBRINO_PFLEGE", "", "", "ucnPflegeAufwandIst", "OBRINO_VOLLZUG_PFLEGE"},
+        New String() {"OBRINO_SONSTIGES", "", "", "ucnSonstAufwandIst", "OBRINO_VOLLZUG_SONSTIGE"}}
+
+    Private Shared Sub FiveMeasures()
+        Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLANZUNG, IST_KAEFER, IST_PFLEGE, IST_SONSTIGES) VALUES " &
+            "(N'HE', N'Holzeinschlag', 1, 0, 0, 0, 0), (N'PZ', N'Pflanzung', 0, 1, 0, 0, 0), (N'KF', N'Käferbekämpfung', 0, 0, 1, 0, 0), " &
+            "(N'JP', N'Jungbestandspflege', 0, 0, 0, 1, 0), (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",
+            "INSERT INTO OBRINO_KOPF (NAME, ID_T_OBRINO_MASSNAHMEN, ID_ACL, ID_ACL_ORG, DATUM) VALUES (N'HE-Nord', 1, 1, 1, GETDATE()), " &
+            "(N'PZ-Nord', 2, 1, 1, GETDATE()), (N'KF-Nord', 3, 1, 1, GETDATE()), (N'JP-Nord', 4, 1, 1, GETDATE()), (N'ZB-Ost', 5, 1, 1, GETDATE())")
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_PlanPage_HarvestPlantingAndBeetlePlansSaved()
+        FiveMeasures()
+        For i = 1 To 3
+            Dim k = Kinds(i - 1)
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
+                                                      Sub(f)
+                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpPlan")
+                                                          Click(f, "bbiBearbeiten")
+                                                          M(CType(M(f, "xtpPlan"), Control).Controls(0), k(1)).Value = 10D + i
+                                                          Click(f, "bbiSpeichern")
+                                                      End Sub)
+            Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, MASSE_SOLL FROM " & k(2))
+            Assert.True(1 = r.Rows.Count, k(2) & ": " & Messages())
+            Assert.Equal(i & "|" & (10 + i), r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_ExecutionPage_EachKindsExecutionSaved()
+        FiveMeasures()
+        For i = 1 To 5
+            Dim k = Kinds(i - 1)
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
+                                                      Sub(f)
+                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                          Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0)
+                                                          Click(f, "bbiBearbeiten")
+                                                          M(CType(M(v, "xtpPlan"), Control).Controls(0), k(3)).Value = 5D + i
+                                                          Click(f, "bbiSpeichern")
+                                                      End Sub)
+            Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, AUFWAND_IST FROM " & k(4))
+            Assert.True(1 = r.Rows.Count, k(4) & ": " & Messages())
+            Assert.Equal(i & "|" & (5 + i), r.Rows(0)(0) & "|" & CDec(r.Rows(0)(1)).ToString("0"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_OrdersPage_AnOrderPickedIsListed()
+        FiveMeasures()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
+                                  h.DialogResult = DialogResult.OK
+                              End Sub
+        Try
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                      Sub(f)
+                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainAuftrag")
+                                                          pick.Start()
+                                                          Click(f, "bbiAddAuftrag")
+                                                          Dim t = CType(M(CType(M(f, "xtpMainAuftrag"), Control).Controls(0), "gcAuftrag").DataSource, DataTable)
+                                                          Assert.True(1 = t.Rows.Count, Messages())
+                                                          Assert.Equal("A-1", t.Rows(0)("NUMMER"))
+                                                      End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_WorkOrdersPage_NewOrderSaved_ANameInUseRefused()
+        FiveMeasures()
+        Sql("INSERT INTO OBRINO_AA_KOPF (ID_OBRINO_KOPF, NAME) VALUES (5, N'AA-1')")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainArbeitsauftrag")
+                                                      Dim a = CType(M(f, "xtpMainArbeitsauftrag"), Control).Controls(0)
+                                                      Click(f, "bbiNeu")
+                                                      M(a, "uctAuftragName").Value = "AA-1"
+                                                      Click(f, "bbiSpeichern")
+                                                      Assert.Contains("FE-MP-01", Messages())
+                                                      M(a, "uctAuftragName").Value = "AA-2"
+                                                      Click(f, "bbiSpeichern")
+                                                      Assert.Contains("FE-MP-08", Messages()) ' saved; no print template for the order in a fresh installation
+                                                  End Sub)
+        Assert.Equal({"5|AA-1", "5|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_DocumentsPage_AFileAddedIsListed()
+        FiveMeasures()
+        Dim file As String = IO.Path.Combine(_dir, "Zaunplan.txt")
+        IO.File.WriteAllText(file, "Zaun 120 m")
+        ' The open dialog answered with the test's file, as its Open button leaves it.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                                  If d Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim o = M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
+                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                  d.DialogResult = DialogResult.OK
+                              End Sub
+        Try
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                      Sub(f)
+                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpDokumente")
+                                                          pick.Start()
+                                                          Click(f, "bbiDocNeu")
+                                                          Dim t = CType(M(M(f, "ucDokumente"), "gcDoc").DataSource, DataTable)
+                                                          Assert.True(1 = t.Rows.Count, Messages())
+                                                          Assert.Equal("Zaunplan.txt", t.Rows(0)("DOKUMENT"))
+                                                      End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_HarvestExecutionPage_ListsTheMeasuresTimberEntries()
+        FiveMeasures()
+        Sql("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb Nord', 1)",
+            "INSERT INTO HAB (ID_HAB_KOPF, ID_OBRINO_KOPF, STK, KUBATUR) VALUES (1, 1, 10, 12.5), (1, 1, 6, 7.5), (1, 2, 3, 3.0), (1, NULL, 1, 1.0)")
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_HOLZEINSCHLAG", 1, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                      Dim p = CType(M(CType(M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
+                                                      Dim t = CType(M(M(p, "ucGridHolzlisten"), "gcHolzlisten").DataSource, DataTable)
+                                                      Assert.True(1 = t.Rows.Count, Messages())
+                                                      Assert.Equal("Hieb Nord|16|20", t.Rows(0)("LISTE") & "|" & t.Rows(0)("STK") & "|" & CDec(t.Rows(0)("KUBATUR")).ToString("0"))
+                                                      Assert.Equal(20D, M(M(p, "ucGridHolzlisten"), "Kubatur"))
+                                                  End Sub)
+    End Sub
+
+End Class
