@@ -159,6 +159,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"(\bVALUES\s*\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))\s*(INSERT\s+INTO\b|SELECT\b|UPDATE\b)", "$1; $2", I);
             s = Regex.Replace(s, "\\bIDENT_CURRENT\\s*\\(\\s*(\u0001\\d+\u0002)\\s*\\)", "(SELECT seq FROM sqlite_sequence WHERE name = $1)", I);
             s = Regex.Replace(s, @"\bISNULL\s*\(", "IFNULL(", I);
+            // @@ROWCOUNT: the rows the last INSERT, UPDATE or DELETE touched (UPDATE ...; IF @@ROWCOUNT = 0 INSERT ...).
+            s = Regex.Replace(s, @"@@ROWCOUNT\b", "changes()", I);
             // UPDATE T SET ..., T.c = ...: T-SQL may name a set column with its table (or the alias of UPDATE a SET ... FROM, which
             // UpdateFrom then rewrites); SQLite takes the bare column.
             s = Regex.Replace(s, @"\bUPDATE\s+(\w+)\s+SET\s(?:(?!\bUPDATE\b).)*", m => Regex.Replace(m.Value, @"((?:\bSET|,)\s*)" + m.Groups[1].Value + @"\.(\w+)(?=\s*=)", "$1$2", I), I | RegexOptions.Singleline);
@@ -646,7 +648,8 @@ namespace Microsoft.Data.SqlClient
         }
 
         /// <summary>... OUTER APPLY (SELECT [TOP n] list FROM rest) a ...: SQLite has no APPLY; the apply leaves the FROM, and each a.c
-        /// of the statement becomes the correlated subquery (SELECT [TOP n] e FROM rest), e the list's item named c (c itself for *).</summary>
+        /// of the statement becomes the correlated subquery (SELECT [TOP n] e FROM rest), e the list's item named c, with or without AS
+        /// (c itself for *).</summary>
         private static string OuterApply(string s)
         {
             var re = new Regex(@"\s+OUTER\s+APPLY\s*\(", I);
@@ -670,7 +673,7 @@ namespace Microsoft.Data.SqlClient
                 s = Regex.Replace(s, @"\b" + a + @"\s*\.\s*(\w+)\b", c =>
                 {
                     string col = c.Groups[1].Value, item = list.Trim() == "*" ? col
-                        : items.Select(x => Regex.Match(x, @"^\s*(.*?)\s+AS\s+" + col + @"\s*$", I | RegexOptions.Singleline))
+                        : items.Select(x => Regex.Match(x, @"^\s*(.*?)\s+(?:AS\s+)?" + col + @"\s*$", I | RegexOptions.Singleline))
                             .First(x => x.Success).Groups[1].Value;
                     return "(SELECT " + top + item + rest + ")";
                 }, I);

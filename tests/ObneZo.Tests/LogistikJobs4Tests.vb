@@ -1,0 +1,97 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 24, logistics (further): the transport planning by works, opened as the main window opens it on rows the test
+''' makes, behind the licence check.
+''' </summary>
+Public Class LogistikJobs4Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("logistik-jobs4-")
+    End Sub
+
+    Private Shared Function Rows(ByVal pSql As String) As String()
+        Return DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TransportPlanByWorks_SavesTheWeeksSchedule_ItsAssistantMakesTransportOrders_SharesNotMaking100Refused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord'), (N'20', N'Fuhr AG', N'Fuhr AG')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_INTER, LANG, KURZ_NATIO) VALUES (N'DE', N'Deutschland', N'D')")
+        ' The works is a wood sort (1); spruce (1) is of the softwood group (1); a lorry carries 25 fm of it.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSM_HAG_FORD (KURZ, LANG) VALUES (N'NH', N'Nadelholz')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG, ID_TSM_HAG_FORD) VALUES (N'FI', N'Fichte', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZSORTE (KURZ, LANG) VALUES (N'W1', N'Werk Nord')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_HS_HA (ID_T_HOLZART, ID_T_HOLZSORTE) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL_GR (KURZ, IST_LKW) VALUES (N'LKW', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_TRANSPORTMITTEL (KURZ, LANG, ID_T_TRANSPORTMITTEL_GR, UNZULASSIG) VALUES (N'LKW', N'Lastwagen', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_TRANSPORTMITTEL_HOLZART_MENGE (ID_T_TRANSPORTMITTEL, ID_T_HOLZART, ID_T_ME, MENGE) VALUES (1, 1, 1, 25)")
+        ' A contract delivering in March and April, and its released wood-ready notice of 60 fm for the works, Fuhr AG to move it.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_ADR_KU, ID_T_NATIONEN_ES, ID_ACL, ID_ACL_ORG, DATUM_LIEFER_VON, DATUM_LIEFER_BIS) VALUES (N'V-1', 1, 1, 1, 1, '2026-03-01', '2026-04-30')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, ID_T_ME, ID_ADR_KUNDE, ID_ADR_LIEFERANT, ID_ADR_LOGISTIKKOORDINATOR, ID_ADR_LIEFERUNG, ID_ADR_TRANSPORTER, ID_ACL_ORG, IST_VORLAGE, DATUM_FREIGABE, DATUM_VON, DATUM_BIS, ID_VERTRAG_KOPF, ID_T_HOLZART, ID_T_HOLZSORTE, ID_T_TRANSPORTMITTEL) " &
+                                   "VALUES (N'BM-001', 60, 1, 1, 1, 1, 1, 2, 1, 0, GETDATE(), '2026-03-02', '2026-03-06', 1, 1, 1, 1)")
+        ' The works' operating hours, 6 to 8 in slots of 60 minutes, and the client setting that shows the planning.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO SW_OPTIONEN (PROPERTY_NAME, NUMBER_VALUE) VALUES (N'BETRIEBZEIT_VON_1', 6), (N'BETRIEBZEIT_BIS_1', 8), (N'ZEITFENSTER_1', 60)")
+        LanviVo.C_Optionen.SetText("NG_CLIENT", "CALLANIX")
+        LanreTo.C_AppSettings.LoadSettings(False)
+        Dim failure As New List(Of Exception)
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "TRANS_AUF")
+                    LogistikJobsTests.Click(f, "bbiTAAssistantAusWerk")
+                    Dim p = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA_PlanWerk)().Single()
+                    Try
+                        ' The week of 2 March 2026, the works chosen: its schedule from the operating hours.
+                        CType(LogistikJobsTests.M(p, "beiLieferInterval"), DevExpress.XtraBars.BarEditItem).EditValue = #3/4/2026#
+                        ' The works typed into its field and the field left (its check looks the text up).
+                        Dim hs = CType(LogistikJobsTests.M(p, "uchHS"), ObraBex.ucHelp)
+                        hs.Value = "W1"
+                        GetType(ObraBex.ucHelp).GetMethod("txtValue_Validating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(hs, {Nothing, New System.ComponentModel.CancelEventArgs()})
+                        Dim percent = CType(LogistikJobsTests.M(p, "gvHarmPercent"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        Dim mill = CType(LogistikJobsTests.M(p, "gvMill"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        LogistikJobsTests.Click(p, "bbiBearbeiten")
+                        ' The week's shares by day: half on Monday, none on the other days, don't make 100 percent (FE-G1-39); nothing saved.
+                        For d = 0 To 6
+                            percent.SetRowCellValue(0, "CALC_SOLL_DAY_" & d, If(d = 0, 50, 0))
+                        Next
+                        LogistikJobsTests.Click(p, "bbiCheckAll")
+                        LogistikJobsTests.Click(p, "bbiDisponiert")
+                        Assert.Contains("FE-G1-39", Messages())
+                        ' All on Monday, a target of 500 fm for the works: the notice's 60 fm planned as its loads, the week saved.
+                        percent.SetRowCellValue(0, "CALC_SOLL_DAY_0", 100)
+                        mill.SetRowCellValue(0, "ZIEL_VORGABE", 500)
+                        LogistikJobsTests.Click(p, "bbiDisponiert")
+                        Assert.Equal("", Messages())
+                        ' The assistant makes the transport orders of the planned loads.
+                        Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
+                            Sub(a)
+                                LogistikJobsTests.Click(a, "bbiSpeichern")
+                                Assert.False(a.Visible)
+                            End Sub, failure)
+                        LogistikJobsTests.Click(p, "bbiTAAssistent")
+                        tm.Dispose()
+                        Assert.Equal("", Messages())
+                    Finally
+                        p.Close()
+                        p.Dispose()
+                    End Try
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+            If failure.Count > 0 Then Throw New Exception("in the assistant; messages: " & Messages(), failure(0))
+        Finally
+            LanviVo.C_Optionen.SetText("NG_CLIENT", "")
+            LanreTo.C_AppSettings.LoadSettings(False)
+        End Try
+        Assert.Equal({"1|1|1|10|2026|500"}, Rows("SELECT ID_T_NATIONEN, ID_T_HOLZSORTE, ID_TSM_HAG_FORD, KW, JAHR, ZIEL_VORGABE FROM SW_MILL_CAPACITY"))
+        Assert.Equal({"1|10|2026|6|8|60"}, Rows("SELECT ID_T_HOLZSORTE, KW, JAHR, BETRIEBSZEIT_VON, BETRIEBSZEIT_BIS, ZEITFENSTER FROM SW_HARMONIEGRAMM_KOPF"))
+        Assert.Equal({"02.03.2026 06:00|50", "02.03.2026 07:00|50"}, DorlaVex.C_Data.Table("SELECT DATUM_VON, PROZENT FROM SW_HARMONIEGRAMM WHERE PROZENT > 0 ORDER BY DATUM_VON").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("dd.MM.yyyy HH:mm") & "|" & CDec(r(1)).ToString("0")).ToArray())
+        Assert.Equal({"TA-001|25|1", "TA-002|25|1", "TA-003|10|1"}, Rows("SELECT NUMMER, MENGE, ID_BEREITSMELDUNG FROM TRANSPORTAUFTRAG ORDER BY ID"))
+    End Sub
+
+End Class
