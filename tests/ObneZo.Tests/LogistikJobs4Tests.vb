@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24, logistics (further): the transport planning by works, opened as the main window opens it on rows the test
-''' makes, behind the licence check.
+''' Issue 24, logistics (further): the transport planning by works and a delivery confirmation's exchange mail, run as the
+''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs4Tests
     Inherits MainWindowTest
@@ -92,6 +92,49 @@ Public Class LogistikJobs4Tests
         Assert.Equal({"1|10|2026|6|8|60"}, Rows("SELECT ID_T_HOLZSORTE, KW, JAHR, BETRIEBSZEIT_VON, BETRIEBSZEIT_BIS, ZEITFENSTER FROM SW_HARMONIEGRAMM_KOPF"))
         Assert.Equal({"02.03.2026 06:00|50", "02.03.2026 07:00|50"}, DorlaVex.C_Data.Table("SELECT DATUM_VON, PROZENT FROM SW_HARMONIEGRAMM WHERE PROZENT > 0 ORDER BY DATUM_VON").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("dd.MM.yyyy HH:mm") & "|" & CDec(r(1)).ToString("0")).ToArray())
         Assert.Equal({"TA-001|25|1", "TA-002|25|1", "TA-003|10|1"}, Rows("SELECT NUMMER, MENGE, ID_BEREITSMELDUNG FROM TRANSPORTAUFTRAG ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryConfirmation_Mailed_ThroughTheLogisticsAccount_ReachesItsSupplier()
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr & ";MultipleActiveResultSets=true") ' as C_ConnStr makes it
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG, TECH_EMAIL) VALUES (N'300', N'Säge Süd', N'Säge Süd', N'saege@holz.example'), (N'400', N'Wald Ost', N'Wald Ost', N'wald@holz.example')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, GUID, MENGE, IST_VORLAGE, ID_ADR_KUNDE, ID_ADR_LIEFERANT, ID_ACL_ORG, DATUM_FREIGABE) VALUES (N'DC-001', N'5d0f6c1e-3b7a-4c52-9a4e-2f1d8b6e7c90', 25, 0, 1, 2, 1, GETDATE())")
+        Using smtp As New SmtpReceiver
+            Try
+                DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_EMAIL (PROPERTY_NAME, HOST, PORT, MAIL_FROM, USERNAME, USE_OUTLOOK) VALUES (N'LOGISTIK_JALVEVIA', N'127.0.0.1', @PORT, N'logistik@forst.example', N'logistik@forst.example', 0)",
+                                           {DorlaVex.C_Data.ParBindNVarCh("PORT", 10, smtp.Port.ToString)})
+                LanreTo.C_AppSettings.LoadSettings(False)
+                Dim shown As String = ""
+                Dim failures = InMainWindow(
+                    Function(f)
+                        ImportJobsTests.FocusNode(f, "ANLIEFERBESTAETIGUNG")
+                        CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                        LogistikJobsTests.Click(f, "bbiLogistikEmail")
+                        Dim until = Now.AddSeconds(30)
+                        While Now < until AndAlso Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_EmailSend)().Any(Function(o) o.Visible) AndAlso Not IO.File.Exists(IO.Path.Combine(_dir, "messages.log"))
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(50)
+                        End While
+                        shown = Messages()
+                        For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_EmailSend)().ToList()
+                            o.Close()
+                            o.Dispose()
+                        Next
+                        Return New List(Of String)
+                    End Function)
+                Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+                Assert.True(shown.Contains("IN-EM-01"), shown & " " & DorlaVex.C_Data.Table("SELECT FEHLER FROM JALVEVIA_MAIL_QUEUE").Rows(0)(0).ToString)
+                Dim m = smtp.Mails.Single()
+                Assert.Equal("wald@holz.example", m.Key)
+                Assert.Contains("DC-001", m.Value)
+            Finally
+                ' The account's settings put back as they were (none).
+                DorlaVex.C_Data.ExecuteSQL("DELETE FROM EINST_EMAIL WHERE PROPERTY_NAME = N'LOGISTIK_JALVEVIA'")
+                LanreTo.C_AppSettings.LoadSettings(False)
+            End Try
+        End Using
+        Assert.Equal({"2|wald@holz.example"}, Rows("SELECT ID_ADR, MAIL_TO FROM JALVEVIA_MAIL"))
     End Sub
 
 End Class
