@@ -246,7 +246,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
                                                          If Not gvHarmPercent Is Nothing Then
                                                              If gvHarmPercent.Columns(ColumName) IsNot Nothing Then
-                                                                 Dim dVal As Decimal = CDec(gvHarmPercent.GetRowCellValue(e.RowHandle, ColumName))
+                                                                 Dim dVal As Decimal = c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(e.RowHandle, ColumName)))
                                                                  Return dVal
                                                              End If
                                                          End If
@@ -404,7 +404,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
                                                             If Not gvHarmPercent Is Nothing Then
                                                                 If gvHarmPercent.Columns(ColumName) IsNot Nothing Then
-                                                                    Dim dVal As Decimal = CDec(gvHarmPercent.GetRowCellValue(pRowIndex, ColumName))
+                                                                    Dim dVal As Decimal = c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(pRowIndex, ColumName)))
                                                                     Return dVal
                                                                 End If
                                                             End If

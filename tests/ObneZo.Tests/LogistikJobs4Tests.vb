@@ -55,14 +55,12 @@ Public Class LogistikJobs4Tests
                         Dim percent = CType(LogistikJobsTests.M(p, "gvHarmPercent"), DevExpress.XtraGrid.Views.Grid.GridView)
                         Dim mill = CType(LogistikJobsTests.M(p, "gvMill"), DevExpress.XtraGrid.Views.Grid.GridView)
                         LogistikJobsTests.Click(p, "bbiBearbeiten")
-                        ' The week's shares by day: half on Monday, none on the other days, don't make 100 percent (FE-G1-39); nothing saved.
-                        For d = 0 To 6
-                            percent.SetRowCellValue(0, "CALC_SOLL_DAY_" & d, If(d = 0, 50, 0))
-                        Next
+                        ' Half the week's loads in Monday's first slot: the shares don't make 100 percent (FE-G1-39), nothing saved.
+                        percent.SetRowCellValue(0, "COL_VALUE_20260302_060000", 50)
                         LogistikJobsTests.Click(p, "bbiCheckAll")
                         LogistikJobsTests.Click(p, "bbiDisponiert")
                         Assert.Contains("FE-G1-39", Messages())
-                        ' All on Monday, a target of 500 fm for the works: the notice's 60 fm planned as its loads, the week saved.
+                        ' All on Monday (its two slots 50 each), a target of 500 fm for the works: the notice's 60 fm planned as its loads, the week saved.
                         percent.SetRowCellValue(0, "CALC_SOLL_DAY_0", 100)
                         mill.SetRowCellValue(0, "ZIEL_VORGABE", 500)
                         LogistikJobsTests.Click(p, "bbiDisponiert")
