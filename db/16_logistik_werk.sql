@@ -59,3 +59,7 @@ CREATE TABLE SW_HARMONIEGRAMM (
     ID_USERS_ANDERUNG INT NULL
 )
 GO
+-- A delivery note's organisation unit: its print finds the client's address through it (021 C_JALVEVIA_TDN.GetMandantId),
+-- as the other logistics records' prints do.
+ALTER TABLE LIEFERSCHEIN ADD ID_ACL INT NULL
+GO
