@@ -143,6 +143,25 @@ Public Class FbwJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub F_OBRINO_Massnahme_ExecutionPage_NewMakesTheExecutionThePageSaves()
+        FiveMeasures()
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                  Sub(f)
+                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                      Dim p = CType(M(CType(M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
+                                                      Click(f, "bbiNeuVollzug") ' SI-MP-01 answered Yes
+                                                      Assert.Contains("SI-MP-01", Messages())
+                                                      Assert.Equal(1, M(p, "Id_Plan"))
+                                                      Click(f, "bbiBearbeiten")
+                                                      M(p, "ucnSonstAufwandIst").Value = 7D
+                                                      Click(f, "bbiSpeichern")
+                                                  End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID, ID_OBRINO_KOPF, ID_USERS, AUFWAND_IST FROM OBRINO_VOLLZUG_SONSTIGE")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("1|5|1|7", r.Rows(0)(0) & "|" & r.Rows(0)(1) & "|" & r.Rows(0)(2) & "|" & CDec(r.Rows(0)(3)).ToString("0"))
+    End Sub
+
+    <Fact>
     Public Sub F_OBRINO_Massnahme_OrdersPage_AnOrderPickedIsListed()
         FiveMeasures()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
