@@ -162,6 +162,42 @@ Public Class FbwJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub F_OBRINO_Massnahme_ExecutionAreas_ADistrictAddedIsListed_TwiceRefused()
+        FiveMeasures()
+        Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'WALDBAUER', N'701', N'Waldbauer', 0)",
+            "UPDATE OBRINO_KOPF SET ID_ADR_WALDBESITZER = (SELECT MAX(ID) FROM ADR) WHERE ID = 5",
+            "INSERT INTO T_GEMARKUNG (GEMARKUNG, GEMARKUNGSKENNZAHL, ID_ADR_WB) VALUES (N'Eichwald', N'1234', (SELECT MAX(ID) FROM ADR))",
+            "INSERT INTO ADR_GEMARKUNGEN (ID_T_GEMARKUNG, ID_ADR_WB) VALUES (1, (SELECT MAX(ID) FROM ADR))")
+        ' The district picker answered with its first district, as its Auswahl button leaves it.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of CalneRio.F_A_T_GEMARKUNG).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  M(h, "gvGemarkung").FocusedRowHandle = 0
+                                  Click(h, "bbiAuswahl")
+                              End Sub
+        Try
+            InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                      Sub(f)
+                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
+                                                          Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0), a = M(v, "ucFlache")
+                                                          M(v, "xtcVollzug").SelectedTabPage = M(v, "xtpFlache")
+                                                          M(a, "xtcEinsatzflache").SelectedTabPage = M(a, "xtpFlacheGemarkung")
+                                                          pick.Start()
+                                                          Click(f, "bbiAddWOGem")
+                                                          Dim t = CType(M(a, "gcGemarkung").DataSource, DataTable)
+                                                          Assert.True(1 = t.Rows.Count, Messages())
+                                                          Assert.Equal("Eichwald|Waldbauer", t.Rows(0)("GEMARKUNG") & "|" & t.Rows(0)("WALDBESITZER"))
+                                                          Click(f, "bbiAddWOGem")
+                                                          Assert.Contains("FE-AD-12", Messages())
+                                                      End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+        Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_VOLLZUG_T_GEMARKUNG WHERE ID_OBRINO_KOPF = 5").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub F_OBRINO_Massnahme_OrdersPage_AnOrderPickedIsListed()
         FiveMeasures()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
