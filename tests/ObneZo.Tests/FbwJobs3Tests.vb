@@ -290,4 +290,21 @@ Public Class FbwJobs3Tests
                                                   End Sub)
     End Sub
 
+    <Fact>
+    Public Sub F_OBRINO_Massnahme_HeadPage_ReleasedAndLockedStored_LockedRefusesEdit()
+        FiveMeasures()
+        InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
+                                                  Sub(f)
+                                                      M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpKopf")
+                                                      Click(f, "tgsFreigabe")
+                                                      Click(f, "tgsGesppert")
+                                                      Assert.True(CType(M(f, "tgsFreigabe"), DevExpress.XtraBars.BarCheckItem).Checked, Messages())
+                                                      Click(f, "bbiBearbeiten") ' locked: edit and release are off
+                                                      Assert.False(CType(M(f, "bbiSpeichern"), DevExpress.XtraBars.BarItem).Enabled)
+                                                      Assert.False(CType(M(f, "tgsFreigabe"), DevExpress.XtraBars.BarItem).Enabled)
+                                                  End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT ID_USERS_FREIGABE, ID_USERS_GESPERRT, CASE WHEN DATUM_FREIGABE IS NULL OR DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM OBRINO_KOPF WHERE ID = 5").Rows(0)
+        Assert.Equal("1|1|1", r(0) & "|" & r(1) & "|" & r(2))
+    End Sub
+
 End Class
