@@ -23,20 +23,52 @@ namespace DevExpress.XtraReports.UI
             foreach (var child in c.Controls) e.Add(Element(child));
             return e;
         }
+        /// <summary>The root element is the report; a control not found by name is made of its Type and added to its
+        /// parent element's control (a band to the report's bands). The root's Query elements (Name, Sql, Parameter
+        /// elements with Name and Expression) are added to the report's SqlDataSource; its DataMember names the query read.</summary>
         public static void Load(XtraReport report, System.Xml.Linq.XDocument doc)
         {
-            foreach (var e in doc.Descendants("Control"))
+            if (doc.Root == null || doc.Root.Name != "Control") return;
+            var member = doc.Root.Attribute("DataMember");
+            if (member != null) report.DataMember = member.Value;
+            var sql = report.DataSource as DevExpress.DataAccess.Sql.SqlDataSource;
+            if (sql != null)
+                foreach (var q in doc.Root.Elements("Query"))
+                {
+                    var query = new DevExpress.DataAccess.Sql.CustomSqlQuery((string)q.Attribute("Name"), (string)q.Attribute("Sql"));
+                    foreach (var p in q.Elements("Parameter"))
+                        query.Parameters.Add(new DevExpress.DataAccess.Sql.QueryParameter((string)p.Attribute("Name"), typeof(DevExpress.DataAccess.Expression), new DevExpress.DataAccess.Expression((string)p.Attribute("Expression"))));
+                    sql.Queries.Add(query);
+                }
+            Load(report, report, doc.Root);
+        }
+        private static void Load(XtraReport report, XRControl c, System.Xml.Linq.XElement e)
+        {
+            var text = e.Attribute("Text");
+            if (text != null) c.Text = text.Value;
+            var bindings = new List<System.Xml.Linq.XElement>(e.Elements("ExpressionBinding"));
+            if (bindings.Count > 0)
             {
-                var name = (string)e.Attribute("Name");
-                XRControl c = name == report.Name ? report : Find(report, name);
-                if (c == null) continue;
-                var text = e.Attribute("Text");
-                if (text != null) c.Text = text.Value;
-                var bindings = new List<System.Xml.Linq.XElement>(e.Elements("ExpressionBinding"));
-                if (bindings.Count == 0) continue;
                 c.ExpressionBindings.Clear();
                 foreach (var b in bindings) c.ExpressionBindings.Add(new ExpressionBinding((string)b.Attribute("PropertyName"), (string)b.Attribute("Expression")));
             }
+            foreach (var child in e.Elements("Control"))
+            {
+                var name = (string)child.Attribute("Name");
+                var found = name == report.Name ? report : Find(report, name) ?? Create(c, child);
+                if (found != null) Load(report, found, child);
+            }
+        }
+        private static XRControl Create(XRControl parent, System.Xml.Linq.XElement e)
+        {
+            var type = typeof(XRControl).Assembly.GetType("DevExpress.XtraReports.UI." + (string)e.Attribute("Type"));
+            if (type == null || type.IsAbstract || !typeof(XRControl).IsAssignableFrom(type)) return null;
+            var c = (XRControl)Activator.CreateInstance(type);
+            c.Name = (string)e.Attribute("Name");
+            var band = c as Band;
+            var owner = parent as XtraReportBase;
+            if (band != null && owner != null) owner.Bands.Add(band); else parent.Controls.Add(c);
+            return c;
         }
         private static XRControl Find(XtraReportBase report, string name)
         {

@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, the reports' rest: a custom report as a ribbon add-on, opened as the main window opens it (user 1 of
+''' organisation 1) on a fresh stand-in database.
+''' </summary>
+Public Class ReportJobsTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-reports-")
+    End Sub
+
+    Private Shared Function Field(Of T)(o As Object, n As String) As T
+        Return HabJobsTests.Field(Of T)(o, n)
+    End Function
+
+    <Fact>
+    Public Sub CustomReportAddOn_ItsRibbonItemOnTheCustomersNode_PrintsTheSelectedAddressesFields()
+        For Each q In {"INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1), (N'MAIER', N'Maier', N'Graz', 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, LDNR) VALUES (N'KU', N'Kunden', N'KU', 1)",
+                       "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)",
+                       "INSERT INTO STRINGS (ID, STRING_FIX_DE) VALUES (990001, N'Adressliste')",
+                       "INSERT INTO CONTROLS (ID, FORM_NAME, CONTROL, ID_STRINGS) VALUES (990001, N'F_Main_Ribb', N'bbiAdressliste', 990001)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The add-on: a report layout (its query reads the add-on's selected records) on the customers' node.
+        Dim layout = Path.Combine(_dir, "Adressliste.repx")
+        File.WriteAllText(layout, "<?xml version=""1.0""?><Control Type=""R_CustAddon"" Name=""CUST_ADDON_Vorlage"" DataMember=""Adressen"">" &
+                          "<Query Name=""Adressen"" Sql=""SELECT ADR.NAME, ADR.ORT FROM ADR INNER JOIN ADDON_SELECTED_IDS S ON S.ID_SELECTED = ADR.ID WHERE S.ID_ADDON = @ADDON AND S.ID_USERS = @USERS ORDER BY ADR.NAME"">" &
+                          "<Parameter Name=""ADDON"" Expression=""?pID_ADDON"" /><Parameter Name=""USERS"" Expression=""?pID_USER"" /></Query>" &
+                          "<Control Type=""PageHeaderBand"" Name=""Kopf""><Control Type=""XRLabel"" Name=""lblTitel"" Text=""Kundenliste"" /></Control>" &
+                          "<Control Type=""DetailBand"" Name=""Detail""><Control Type=""XRLabel"" Name=""lblName""><ExpressionBinding PropertyName=""Text"" Expression=""[NAME]"" /></Control>" &
+                          "<Control Type=""XRLabel"" Name=""lblOrt""><ExpressionBinding PropertyName=""Text"" Expression=""[ORT]"" /></Control></Control></Control>")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CUSTOM_RIBBON_ADDONS (ID_CONTROLS, NODE_TAG, TEXT, GROUP_NAME, IST_BUTTON, IST_CONTEXT_MENU, IST_REPORT, COMMAND) VALUES (990001, N'ADR_KU', N'Adressliste', N'Berichte', 1, 0, 1, @P)",
+                                   {DorlaVex.C_Data.ParBindNVarCh("P", 255, layout)})
+        Dim printed As New List(Of String), item As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed.AddRange(p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Dim failures As List(Of String)
+        Try
+            failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR_KU")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.FocusedRowHandle = 0
+                                        gv.SelectAll()
+                                        Dim group = Field(Of DevExpress.XtraBars.Ribbon.RibbonControl)(f, "rcMain").Pages(0).Groups.Cast(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup).Single(Function(g) g.Name.StartsWith("rpgCustGroup"))
+                                        Dim btn = group.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single().Item
+                                        item = group.Text & "/" & btn.Caption
+                                        preview.Start()
+                                        btn.PerformClick()
+                                        Return New List(Of String)
+                                    End Function)
+        Finally
+            preview.Dispose()
+        End Try
+        Assert.Empty(failures)
+        Assert.Equal("Berichte/Adressliste", item)
+        Assert.Equal({"Kundenliste", "Huber", "Ulm", "Müller", "Bonn"}, printed) ' Maier, no customer, not listed
+    End Sub
+
+End Class
