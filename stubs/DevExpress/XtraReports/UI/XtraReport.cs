@@ -79,7 +79,8 @@ namespace DevExpress.XtraReports.UI
         /// <summary>Writes the bands and controls (names, types, texts and expressions) as XML.</summary>
         public void SaveLayoutToXml(string path) { ReportLayout.Save(this).Save(path); }
         public void SaveLayoutToXml(System.IO.Stream stream) { ReportLayout.Save(this).Save(stream); }
-        /// <summary>Reads XML written by SaveLayoutToXml: the controls found by name take the stored texts and expressions.</summary>
+        /// <summary>Reads XML written by SaveLayoutToXml: the controls found by name take the stored texts and expressions;
+        /// others are made of their type, the data source takes the layout's queries (ReportLayout.Load).</summary>
         public void LoadLayoutFromXml(string path) { ReportLayout.Load(this, System.Xml.Linq.XDocument.Load(path)); }
         public void LoadLayoutFromXml(System.IO.Stream stream) { ReportLayout.Load(this, System.Xml.Linq.XDocument.Load(stream)); }
         /// <summary>Loads an XML layout. A layout in code form (older .repx, C# source) is not compiled by the stand-in:
