@@ -71,6 +71,11 @@ Public MustInherit Class FreshDatabaseTest
     End Function
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        ' A wait form the test's program left shown (the stand-in nests a ShowForm that comes while one is shown, as the
+        ' Outlook import's one a mail) is closed with the test: a later test's window would open modeless beside it.
+        While DevExpress.XtraSplashScreen.SplashScreenManager.DefaultSplashForm IsNot Nothing
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+        End While
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
         DorlaVex.C_Data.CloseConnection()
         Environment.SetEnvironmentVariable("OBNEZO_DB_DIR", Nothing)

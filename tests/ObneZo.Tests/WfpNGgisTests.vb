@@ -207,4 +207,29 @@ Public Class WfpNGgisTests
         Assert.False(File.Exists(_log), "a message was shown")
     End Sub
 
+    <Fact>
+    Public Sub ContractTile_AnswersWithTheLicenceMessage_AndTheContractOfThePositionOpens()
+        ' A forest site on the position, a contract whose plan names that site: the contract the tile leads to.
+        Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'77', N'HUBER', N'Huber', N'Huber Wald')")
+        Exec("INSERT INTO GEO_POSITION (GEO) VALUES (NULL)")
+        Exec("INSERT INTO T_QUASATOR (KURZ, ID_ADR_WB) VALUES (N'Q1', 1)")
+        Exec("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (1, 1)")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-9', 1)")
+        Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF) VALUES (1)")
+        Exec("INSERT INTO WPV_PLAN_T_QUASATOR (ID_WPV_PLAN, ID_T_QUASATOR) VALUES (1, 1)")
+        ' Another owner's contract, on no site of the position.
+        Exec("INSERT INTO ADR (NUMMER, KURZ, NAME, KURZBEZEICHNUNG) VALUES (N'78', N'MEIER', N'Meier', N'Meier Forst')")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-10', 2)")
+        InSession(Sub()
+                      ' The tile, clicked as a user would: without a licence key it shows the licence message and stays open.
+                      Assert.Null(Click("tiWPV", ""))
+                      Dim afterTile As String = File.ReadAllText(_log)
+                      Assert.Contains("FE-GL-95", afterTile)
+                      ' What the tile starts (AppMgr's "WPV" case): the contract found from the position opens.
+                      Dim shown = Opened(Of CalneRio.F_Waldpflegevertrag)(Sub() AppMgrRun("RunWPV", "1", ""), Function(w) w.Text)
+                      Assert.NotNull(shown)
+                      Assert.Contains("(77 - Huber Wald)", shown)
+                      Assert.Equal(afterTile, File.ReadAllText(_log))
+                  End Sub)
+    End Sub
 End Class

@@ -24,12 +24,14 @@ namespace DevExpress.XtraSplashScreen
             }
             CloseShown();
         }
-        /// <summary>Closes the splash form shown now (the nested calls stay open).</summary>
+        /// <summary>Closes the splash form shown now (the nested calls stay open); also while a modal dialog has disabled it
+        /// (Mono's Close leaves a disabled form open).</summary>
         private static void CloseShown()
         {
             var f = DefaultSplashForm;
             DefaultSplashForm = null;
             if (f != null && !f.IsDisposed) f.Close();
+            if (f != null && !f.IsDisposed) f.Dispose();
         }
         /// <summary>The manager of the default wait form while one is shown, else null.</summary>
         public static SplashScreenManager Default { get; private set; }
