@@ -229,6 +229,7 @@ Public Class AppConfigJobsTests
                                             LogistikJobsTests.M(c, "bbiSpeichern").PerformClick()
                                         Next
                                         c.Close()
+                                        c.Dispose() ' its close asks to save the refused entry, saves it again in vain and stays open
                                         Return New List(Of String)
                                     End Function)
         Dim shown = Messages()
