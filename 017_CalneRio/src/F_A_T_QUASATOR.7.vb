@@ -200,4 +200,36 @@ Partial Public Class F_A_T_QUASATOR
         End If
     End Sub
 
+    ''' <summary>
+    ''' The map drawing tools: the object drawn in F_GMapAddGeo over a copy of the map is stored with the focused site
+    ''' (SaveGeoData, which draws the map again).
+    ''' </summary>
+    Private Sub bbiAddPOI_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPOI.ItemClick
+        AddGeoObject("POINT")
+    End Sub
+
+    Private Sub bbiAddText_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddText.ItemClick
+        AddGeoObject("TEXT")
+    End Sub
+
+    Private Sub bbiAddLine_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddLine.ItemClick
+        AddGeoObject("LINE")
+    End Sub
+
+    Private Sub bbiAddPolygon_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPolygon.ItemClick
+        AddGeoObject("POLYGON")
+    End Sub
+
+    Private Sub AddGeoObject(ByVal geoTyp As String)
+        If gvQuasator.FocusedRowHandle < 0 Then Exit Sub
+        Dim intID As Integer = CInt(gvQuasator.GetDataRow(gvQuasator.FocusedRowHandle)("ID"))
+
+        Dim ff As New F_GMapAddGeo(geoTyp)
+        Dim InList As List(Of C_GmapPoint) = ff.Run(MapControl.Position, CInt(MapControl.Zoom), C_Map.CopyOverlay(gOverlay))
+        ff.Dispose()
+        If InList.Count > 0 Then
+            SaveGeoData(intID, geoTyp, InList)
+        End If
+    End Sub
+
 End Class
