@@ -148,6 +148,10 @@ namespace Microsoft.Data.SqlClient
                 s = "VACUUM INTO \u0001" + k + "\u0002";
             }
             s = Regex.Replace(s, @"^\s*DECLARE\s+@(\w+)\s+INT\s+EXEC(UTE)?\s+@\1\s*=\s*sp_updatestats\s+SELECT\s+@\1\s*;?\s*$", "ANALYZE; SELECT 0", I);
+            // DECLARE @v type = expression SELECT ... @v ...: one value declared for the select after it (a drawn area's size,
+            // C_Map.GetPolygonArea); the select reads the expression in its place.
+            var declared = Regex.Match(s, @"^\s*DECLARE\s+@(\w+)\s+(?!TABLE\b)\w+\s*=\s*((?:(?!\bSET\b).)+?)\s+(SELECT\b.*)$", I | RegexOptions.Singleline);
+            if (declared.Success) s = Regex.Replace(declared.Groups[3].Value, "@" + declared.Groups[1].Value + @"\b", "(" + declared.Groups[2].Value + ")");
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
@@ -172,6 +176,8 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\b((\w+\.)?\w+)\.STAs(Text|Binary)\s*\(\s*\)", "tsql_geo_wkt($1)", I);
             s = Regex.Replace(s, @"\bgeometry::ST(Geom|Poly)FromText\s*\(", "tsql_geo_fromtext(", I);
             s = Regex.Replace(s, @"\)\s*\.MakeValid\(\)", ")", I);
+            // The type of a geometry made from text (F_GMapAddGeo's check of a drawn area).
+            s = Regex.Replace(s, @"\btsql_geo_fromtext\(([^()]*)\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type(tsql_geo_fromtext($1))", I);
             s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
             s = Regex.Replace(s, @"\bCONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_convert('$1',", I);
             // CAST(x AS date/datetime): the date CONVERT gives; such a datetime + a CONVERTed time adds as SQL Server's datetimes do.

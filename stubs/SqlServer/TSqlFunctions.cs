@@ -265,7 +265,7 @@ namespace Microsoft.Data.SqlClient
         {
             public override object Invoke(object[] a)
             {
-                var m = System.Text.RegularExpressions.Regex.Match(Text(a[0]) ?? "", @"^\s*(\w+)");
+                var m = System.Text.RegularExpressions.Regex.Match(Wkt(a[0]) ?? "", @"^\s*(\w+)");
                 return m.Success ? (object)m.Groups[1].Value : DBNull.Value;
             }
         }

@@ -215,14 +215,16 @@ Public Class SettingsJobs4Tests
         Assert.Equal("1 A7", picked)
     End Sub
 
-    ''' <summary>Issue 26 M4: a text placed with the map tool (bbiAddText, F_GMapAddGeo) on a forest site the test makes, from its
-    ''' settings node with the map shown: stored with the site (SaveGeoData) and drawn on the site's map when it is opened again.</summary>
+    ''' <summary>Issue 26 M4: a text and an area drawn with the map tools (bbiAddText, bbiAddPolygon, F_GMapAddGeo) on a forest site
+    ''' the test makes, from its settings node with the map shown: stored with the site (SaveGeoData) and drawn on the site's map
+    ''' when it is opened again.</summary>
     <Fact>
-    Public Sub ForestSites_ATextPlacedOnASitesMap_StoredAndShownAgain()
+    Public Sub ForestSites_ATextAndAnAreaDrawnOnASitesMap_StoredAndShownAgain()
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR (ID_ACL_ORG, WO1, ORTSNAME) VALUES (1, N'7', N'Altholz')")
-        ' In the drawing dialog the user clicks the map, types the text in the input box and saves.
-        Dim busy As Boolean
+        ' In the drawing dialog the user clicks the map (once for the text, three corners for the area), types the text in the
+        ' input box and saves.
+        Dim seen As Form = Nothing, clicks As Integer = 1
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim box = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.AcceptButton IsNot Nothing AndAlso w.Controls.OfType(Of TextBox).Any())
@@ -232,11 +234,13 @@ Public Class SettingsJobs4Tests
                                    Exit Sub
                                End If
                                Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
-                               If busy OrElse d Is Nothing OrElse Not d.Visible Then Exit Sub
-                               busy = True
+                               If d Is Nothing OrElse d Is seen OrElse Not d.Visible Then Exit Sub
+                               seen = d
                                Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
                                d.BeginInvoke(New Action(Sub()
-                                                            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2, map.Height \ 2, 0)})
+                                                            For i = 1 To clicks
+                                                                GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2 + If(i > 1, 40, 0), map.Height \ 2 + If(i > 2, 40, 0), 0)})
+                                                            Next
                                                             Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
                                                         End Sub))
                            End Sub
@@ -250,16 +254,21 @@ Public Class SettingsJobs4Tests
                     Field(Of DevExpress.XtraBars.BarCheckItem)(f, "tgsShowMap").Checked = True ' kept for the user when the form closes
                     Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").FocusedRowHandle = 0
                     Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddText").PerformClick()
+                    clicks = 3
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddPolygon").PerformClick()
                 End Sub)
             If failure Is Nothing Then failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
                 Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
-                Sub(f) shown = String.Join("|", Field(Of GMap.NET.WindowsForms.GMapOverlay)(f, "gOverlay").Markers.Select(Function(m) m.GetType().Name & " " & m.ToolTipText)))
+                Sub(f)
+                    Dim o = Field(Of GMap.NET.WindowsForms.GMapOverlay)(f, "gOverlay")
+                    shown = String.Join("|", o.Markers.Select(Function(m) m.GetType().Name & " " & m.ToolTipText)) & "|" & o.Polygons.Count & " area of " & o.Polygons.Single().Points.Count & " points"
+                End Sub)
         Finally
             t.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
-        Assert.Equal("1 TEXT Rückegasse 2", String.Join(" ", DorlaVex.C_Data.Table("SELECT G.ID_T_QUASATOR, G.TYP, G.INFO FROM T_QUASATOR_GEO G INNER JOIN GEO_POSITION GP ON GP.ID = G.ID_GEO_POSITION WHERE GP.GEO IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
-        Assert.Equal("GMapMarkerLabel Rückegasse 2", shown)
+        Assert.Equal("1 TEXT Rückegasse 2|1 POLYGON ", String.Join("|", DorlaVex.C_Data.Table("SELECT G.ID_T_QUASATOR, G.TYP, G.INFO FROM T_QUASATOR_GEO G INNER JOIN GEO_POSITION GP ON GP.ID = G.ID_GEO_POSITION WHERE GP.GEO IS NOT NULL ORDER BY G.ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        Assert.Equal("GMapMarkerLabel Rückegasse 2|1 area of 4 points", shown)
     End Sub
 
 End Class
