@@ -18,7 +18,9 @@ Partial Public Class R_LohnMitarbeiterAll
         Dim detailTable As New DevExpress.XtraReports.UI.XRTable()
         ' One cell per column of the procedure's rows.
         For Each col As String In dsLohnMitarbeiterAll.ColumnNames
-            detailRow.Cells.Add(New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "[" & col & "]"})
+            Dim cell As New DevExpress.XtraReports.UI.XRTableCell()
+            cell.ExpressionBindings.Add(New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[" & col & "]"))
+            detailRow.Cells.Add(cell)
         Next
         detailTable.Rows.Add(detailRow)
         detail.Controls.Add(detailTable)

@@ -87,4 +87,48 @@ Public Class AddressPlanJobsTests
         Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub EmployeeOverview_TheNodeListsTheMonthsHours_AndItsReportPrintsThem()
+        Dim today = Date.Today
+        For Each s In {"INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+                       "INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'MAIER', N'502', N'Maier', 0)",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        ' Huber's hours of this month; Maier's of the month before are not in the overview.
+        Dim first = New Date(today.Year, today.Month, 1)
+        For Each z In {Tuple.Create(1, today, "7.5"), Tuple.Create(1, first, "2"), Tuple.Create(2, first.AddDays(-1), "8")}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, DATUM_BUCHUNG, MENGE, ID_AUFTRAG_KOPF, ID_ACL) VALUES (" & z.Item1 & ", @D, " & z.Item3 & ", 1, 1)",
+                                       {DorlaVex.C_Data.ParBindDate("D", z.Item2)})
+        Next
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim listed As New List(Of String), printed As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed = String.Join(vbLf, p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "MITARBEIT_UBERSICHT")
+                                            Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                            For i = 0 To gv.DataRowCount - 1
+                                                listed.Add(gv.GetRowCellValue(i, "NAME").ToString & " " & CDec(gv.GetRowCellValue(i, "STUNDEN")).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
+                                            Next
+                                            Dim items = CType(M(f, "pmDxReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item)
+                                            preview.Start()
+                                            items.First(Function(i) i.Name = "ARBEIT01").PerformClick()
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Finally
+            preview.Dispose()
+        End Try
+        Assert.Equal({"Huber 9.5"}, listed)
+        Assert.True(printed.Contains("Huber") AndAlso printed.Contains(9.5D.ToString()) AndAlso Not printed.Contains("Maier"), printed)
+    End Sub
+
 End Class
