@@ -131,4 +131,36 @@ Public Class AddressPlanJobsTests
         Assert.True(printed.Contains("Huber") AndAlso printed.Contains(9.5D.ToString()) AndAlso Not printed.Contains("Maier"), printed)
     End Sub
 
+    <Fact>
+    Public Sub PlanningNodes_EachListsTheRecordsOfItsForm()
+        For Each s In {"INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG, ID_ACL) VALUES (N'HUBER', N'501', N'Huber', 0, 1)",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ZEITERFASSUNG, ID_ACL) VALUES (N'A-1', N'Pflege', 1, 1)",
+                       "INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, ID_AUFTRAG_KOPF, MENGE, ID_ACL) VALUES (1, 1, 7.5, 1)",
+                       "INSERT INTO FOERDER_KOPF (NUMMER, ID_ADR_WB, ID_ACL_ORG, ID_ACL) VALUES (N'F-1', 1, 1, 1)",
+                       "INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL) VALUES (N'S-1', 1)",
+                       "INSERT INTO T_HOLZLAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Nord', 0)",
+                       "INSERT INTO T_HOLZLAGERGRUPPE (KURZ, ID_T_HOLZLAGERBEREICH, UNZULASSIG) VALUES (N'Polterplatz', 1, 0)",
+                       "INSERT INTO HOLZLAGER (ID_T_HOLZLAGERGRUPPE, NUMMER) VALUES (1, N'HL-1')",
+                       "INSERT INTO T_LAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Werk', 0)",
+                       "INSERT INTO T_LAGERGRUPPE (KURZ, ID_T_LAGERBEREICH, UNZULASSIG) VALUES (N'Halle', 1, 0)",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_LAGERGRUPPE, UNZULASSIG) VALUES (N'Hof', 1, 0)",
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, MENGE_ZUGANG) VALUES (1, 10)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ZEIT_ERFASSUNG SET DATUM_BUCHUNG = @D", {DorlaVex.C_Data.ParBindDate("D", Date.Today)})
+        Dim listed As New List(Of String)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        For Each n In {"AUFTRAGE", "ZEITERFASSUNG", "LEIST_FOERDER", "STEH", "HOLZLAGER_GRUPPE1", "LAGER_GRUPPE1"}
+                                            ImportJobsTests.FocusNode(f, n)
+                                            listed.Add(n & " " & String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetRowCellValue(i, "ID").ToString)))
+                                        Next
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim shown = Messages()
+        Assert.False(shown.Contains("FE-"), shown) ' (the main window's closing asks SI-GL-04)
+        Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1"}, listed)
+    End Sub
+
 End Class
