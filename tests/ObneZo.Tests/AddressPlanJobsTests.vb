@@ -4,8 +4,9 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11) and the
-''' employees' overview (P14), as the main window opens them, behind the licence check, on rows and files the tests make.
+''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11), the
+''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P13), as the main window opens them, behind
+''' the licence check, on rows and files the tests make.
 ''' </summary>
 Public Class AddressPlanJobsTests
     Inherits MainWindowTest
