@@ -1,0 +1,167 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11), the
+''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P13), as the main window opens them, behind
+''' the licence check, on rows and files the tests make.
+''' </summary>
+Public Class AddressPlanJobsTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("adr-plan-jobs-")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
+    End Sub
+
+    Private Shared Function M(o As Object, n As String) As Object
+        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = ty.GetProperty(n, fl)
+        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, n As String)
+        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
+    ''' <summary>The node BEV_ABFRAGEN's form (F_BEVSchnitstelle): its GPX import reads pGpx, picked in the open dialog as its
+    ''' Open button leaves it, and the file's first waypoint is taken (F_BEVImpGPX's Auswahl). Returns the queries listed after.</summary>
+    Private Function ImportGpx(pGpx As String) As DataTable
+        Dim file As String = Path.Combine(_dir, "punkte.gpx")
+        IO.File.WriteAllText(file, pGpx)
+        Dim listed As DataTable = Nothing
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                                  If d Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim o = M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
+                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                  d.DialogResult = DialogResult.OK
+                              End Sub
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "BEV_ABFRAGEN", False),
+                                                AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVSchnitstelle)(Sub(w)
+                                                                                                            pick.Start()
+                                                                                                            Click(w, "bbiImpGPX")
+                                                                                                            listed = CType(CType(M(w, "gcAbfragen"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+                                                                                                            w.Close()
+                                                                                                        End Sub),
+                                                AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVImpGPX)(Sub(w)
+                                                                                                      CType(M(w, "gvAbfragen"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                                                                                                      Click(w, "bbiAuswahl")
+                                                                                                      If w.Visible Then w.Close()
+                                                                                                  End Sub))
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Finally
+            pick.Dispose()
+        End Try
+        Return listed
+    End Function
+
+    Private Shared Function Gpx(pLat As String, pLon As String) As String
+        Return "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1"">" &
+               "<wpt lat=""" & pLat & """ lon=""" & pLon & """><time>2026-03-03T10:00:00Z</time><name>Grenzstein 7</name></wpt></gpx>"
+    End Function
+
+    <Fact>
+    Public Sub CadastralQueries_AGpxWaypointTaken_IsListedAsAQueryWithItsPoint()
+        Dim listed = ImportGpx(Gpx("47.2692", "11.4041"))
+        Assert.True(1 = listed.Rows.Count, Messages())
+        Assert.Equal("Grenzstein 7", listed.Rows(0)("BEMERKUNG"))
+        Assert.Equal(47.2692, CDbl(listed.Rows(0)("LATITUDE")), 4)
+        Assert.Equal(11.4041, CDbl(listed.Rows(0)("LONGITUDE")), 4)
+    End Sub
+
+    <Fact>
+    Public Sub CadastralQueries_AGpxWaypointOutsideAustria_IsRefused()
+        Dim listed = ImportGpx(Gpx("52.5200", "13.4050"))
+        Dim shown = Messages()
+        Assert.True(shown.Contains("FE-G1-11"), shown)
+        Assert.Equal(0, listed.Rows.Count)
+        Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeOverview_TheNodeListsTheMonthsHours_AndItsReportPrintsThem()
+        Dim today = Date.Today
+        For Each s In {"INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+                       "INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'MAIER', N'502', N'Maier', 0)",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        ' Huber's hours of this month; Maier's of the month before are not in the overview.
+        Dim first = New Date(today.Year, today.Month, 1)
+        For Each z In {Tuple.Create(1, today, "7.5"), Tuple.Create(1, first, "2"), Tuple.Create(2, first.AddDays(-1), "8")}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, DATUM_BUCHUNG, MENGE, ID_AUFTRAG_KOPF, ID_ACL) VALUES (" & z.Item1 & ", @D, " & z.Item3 & ", 1, 1)",
+                                       {DorlaVex.C_Data.ParBindDate("D", z.Item2)})
+        Next
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim listed As New List(Of String), printed As String = ""
+        Dim preview As New Timer With {.Interval = 200}
+        AddHandler preview.Tick, Sub()
+                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                     If p Is Nothing Then Exit Sub
+                                     preview.Stop()
+                                     printed = String.Join(vbLf, p.Report.DocumentLines)
+                                     p.Close()
+                                 End Sub
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "MITARBEIT_UBERSICHT")
+                                            Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                            For i = 0 To gv.DataRowCount - 1
+                                                listed.Add(gv.GetRowCellValue(i, "NAME").ToString & " " & CDec(gv.GetRowCellValue(i, "STUNDEN")).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
+                                            Next
+                                            Dim items = CType(M(f, "pmDxReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item)
+                                            preview.Start()
+                                            items.First(Function(i) i.Name = "ARBEIT01").PerformClick()
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Finally
+            preview.Dispose()
+        End Try
+        Assert.Equal({"Huber 9.5"}, listed)
+        Assert.True(printed.Contains("Huber") AndAlso printed.Contains(9.5D.ToString()) AndAlso Not printed.Contains("Maier"), printed)
+    End Sub
+
+    <Fact>
+    Public Sub PlanningNodes_EachListsTheRecordsOfItsForm()
+        For Each s In {"INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG, ID_ACL) VALUES (N'HUBER', N'501', N'Huber', 0, 1)",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ZEITERFASSUNG, ID_ACL) VALUES (N'A-1', N'Pflege', 1, 1)",
+                       "INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, ID_AUFTRAG_KOPF, MENGE, ID_ACL) VALUES (1, 1, 7.5, 1)",
+                       "INSERT INTO FOERDER_KOPF (NUMMER, ID_ADR_WB, ID_ACL_ORG, ID_ACL) VALUES (N'F-1', 1, 1, 1)",
+                       "INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL) VALUES (N'S-1', 1)",
+                       "INSERT INTO T_HOLZLAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Nord', 0)",
+                       "INSERT INTO T_HOLZLAGERGRUPPE (KURZ, ID_T_HOLZLAGERBEREICH, UNZULASSIG) VALUES (N'Polterplatz', 1, 0)",
+                       "INSERT INTO HOLZLAGER (ID_T_HOLZLAGERGRUPPE, NUMMER) VALUES (1, N'HL-1')",
+                       "INSERT INTO T_LAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Werk', 0)",
+                       "INSERT INTO T_LAGERGRUPPE (KURZ, ID_T_LAGERBEREICH, UNZULASSIG) VALUES (N'Halle', 1, 0)",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_LAGERGRUPPE, UNZULASSIG) VALUES (N'Hof', 1, 0)",
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, MENGE_ZUGANG) VALUES (1, 10)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ZEIT_ERFASSUNG SET DATUM_BUCHUNG = @D", {DorlaVex.C_Data.ParBindDate("D", Date.Today)})
+        Dim listed As New List(Of String)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        For Each n In {"AUFTRAGE", "ZEITERFASSUNG", "LEIST_FOERDER", "STEH", "HOLZLAGER_GRUPPE1", "LAGER_GRUPPE1"}
+                                            ImportJobsTests.FocusNode(f, n)
+                                            listed.Add(n & " " & String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetRowCellValue(i, "ID").ToString)))
+                                        Next
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim shown = Messages()
+        Assert.False(shown.Contains("FE-"), shown) ' (the main window's closing asks SI-GL-04)
+        Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1"}, listed)
+    End Sub
+
+End Class
