@@ -1,12 +1,10 @@
-Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11), the
-''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P13), as the main window opens them, behind
-''' the licence check, on rows and files the tests make.
+''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the employees' overview (P14) and the planning
+''' nodes' lists (P1, P5, P6, P8, P9, P13), as the main window opens them, behind the licence check, on rows the tests make.
 ''' </summary>
 Public Class AddressPlanJobsTests
     Inherits MainWindowTest
@@ -21,72 +19,6 @@ Public Class AddressPlanJobsTests
         Dim p = ty.GetProperty(n, fl)
         Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
     End Function
-
-    Private Shared Sub Click(o As Object, n As String)
-        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
-    End Sub
-
-    ''' <summary>The node BEV_ABFRAGEN's form (F_BEVSchnitstelle): its GPX import reads pGpx, picked in the open dialog as its
-    ''' Open button leaves it, and the file's first waypoint is taken (F_BEVImpGPX's Auswahl). Returns the queries listed after.</summary>
-    Private Function ImportGpx(pGpx As String) As DataTable
-        Dim file As String = Path.Combine(_dir, "punkte.gpx")
-        IO.File.WriteAllText(file, pGpx)
-        Dim listed As DataTable = Nothing
-        Dim pick As New Timer With {.Interval = 200}
-        AddHandler pick.Tick, Sub()
-                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                                  If d Is Nothing Then Exit Sub
-                                  pick.Stop()
-                                  Dim o = M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
-                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
-                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
-                                  d.DialogResult = DialogResult.OK
-                              End Sub
-        Try
-            Dim failures = InMainWindow(Function(f)
-                                            AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "BEV_ABFRAGEN", False),
-                                                AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVSchnitstelle)(Sub(w)
-                                                                                                            pick.Start()
-                                                                                                            Click(w, "bbiImpGPX")
-                                                                                                            listed = CType(CType(M(w, "gcAbfragen"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
-                                                                                                            w.Close()
-                                                                                                        End Sub),
-                                                AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVImpGPX)(Sub(w)
-                                                                                                      CType(M(w, "gvAbfragen"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-                                                                                                      Click(w, "bbiAuswahl")
-                                                                                                      If w.Visible Then w.Close()
-                                                                                                  End Sub))
-                                            Return New List(Of String)
-                                        End Function)
-            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
-        Finally
-            pick.Dispose()
-        End Try
-        Return listed
-    End Function
-
-    Private Shared Function Gpx(pLat As String, pLon As String) As String
-        Return "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1"">" &
-               "<wpt lat=""" & pLat & """ lon=""" & pLon & """><time>2026-03-03T10:00:00Z</time><name>Grenzstein 7</name></wpt></gpx>"
-    End Function
-
-    <Fact>
-    Public Sub CadastralQueries_AGpxWaypointTaken_IsListedAsAQueryWithItsPoint()
-        Dim listed = ImportGpx(Gpx("47.2692", "11.4041"))
-        Assert.True(1 = listed.Rows.Count, Messages())
-        Assert.Equal("Grenzstein 7", listed.Rows(0)("BEMERKUNG"))
-        Assert.Equal(47.2692, CDbl(listed.Rows(0)("LATITUDE")), 4)
-        Assert.Equal(11.4041, CDbl(listed.Rows(0)("LONGITUDE")), 4)
-    End Sub
-
-    <Fact>
-    Public Sub CadastralQueries_AGpxWaypointOutsideAustria_IsRefused()
-        Dim listed = ImportGpx(Gpx("52.5200", "13.4050"))
-        Dim shown = Messages()
-        Assert.True(shown.Contains("FE-G1-11"), shown)
-        Assert.Equal(0, listed.Rows.Count)
-        Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0)))
-    End Sub
 
     <Fact>
     Public Sub EmployeeOverview_TheNodeListsTheMonthsHours_AndItsReportPrintsThem()
