@@ -1,0 +1,73 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, audit: the parts no other test covered, opened as the main window opens them (user 1 of organisation 1) on a
+''' fresh stand-in database.
+''' </summary>
+Public Class SettingsJobs5Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-settings5-")
+    End Sub
+
+    <Fact>
+    Public Sub Task_WithoutATitle_IsRefused()
+        Dim shown As String = ""
+        Dim failure As New List(Of Exception)
+        Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AufgabeNGEdit)(
+            Sub(d)
+                Dim save = AdrJobs3Tests.Field(Of Control)(d, "btnSave")
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(save, {EventArgs.Empty})
+                shown = Messages()
+            End Sub, failure)
+        Try
+            Global.ObneZo.F_AufgabeNGEdit.RunNew(Nothing, 0) ' as the main window's new-task item opens it
+        Finally
+            tm.Dispose()
+        End Try
+        Assert.Empty(failure)
+        Assert.Contains("FE-GL-49", shown)
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM AUFGABE").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Appearance_SavedFromTheRibbon_IsStoredForTheUser_AndShownInTheMainWindow()
+        Dim popupBefore = DevExpress.XtraEditors.WindowsFormsSettings.PopupMenuStyle
+        Dim fontBefore = DevExpress.XtraEditors.WindowsFormsSettings.DefaultFont
+        Dim advancedBefore = DevExpress.XtraGrid.Views.Grid.GridView.UseAdvancedCustomizationForm
+        Dim filterShown As Boolean, shown As String = ""
+        Dim failure As New List(Of Exception)
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "ADR")
+                                            Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AppAussehen)(
+                                                Sub(d)
+                                                    AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                    AdrJobs3Tests.Field(Of Object)(AdrJobs3Tests.Field(Of Object)(d, "ucAppAussehen"), "uccGridCustomFindpanel").ValueChecked = True
+                                                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                End Sub, failure)
+                                            Messages()
+                                            Try
+                                                AdrJobs3Tests.Click(f, "bbiAppAussehen")
+                                            Finally
+                                                tm.Dispose()
+                                            End Try
+                                            shown = Messages()
+                                            filterShown = AdrJobs3Tests.Field(Of Control)(f, "gcGridFilter").Visible
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+        Finally
+            DevExpress.XtraEditors.WindowsFormsSettings.PopupMenuStyle = popupBefore
+            DevExpress.XtraEditors.WindowsFormsSettings.DefaultFont = fontBefore
+            DevExpress.XtraGrid.Views.Grid.GridView.UseAdvancedCustomizationForm = advancedBefore
+        End Try
+        Assert.Empty(failure)
+        Assert.Equal(1, Convert.ToInt32(DorlaVex.C_Data.Table("SELECT GRID_CUST_FIND_PANEL FROM USERS_LAYOUT WHERE ID_USERS = 1").Rows(0)(0)))
+        Assert.True(filterShown)
+        Assert.Equal("", shown)
+    End Sub
+
+End Class
