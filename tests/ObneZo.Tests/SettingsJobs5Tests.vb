@@ -70,4 +70,36 @@ Public Class SettingsJobs5Tests
         Assert.Equal("", shown)
     End Sub
 
+    <Fact>
+    Public Sub CostProject_SavedFromItsNode_ATakenShortNameRefused()
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_KLR_PROJEKT)(
+                                            Sub(d)
+                                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                m("uctTabelleKurz").Value = "WEG"
+                                                m("uctTabelleLang").Value = "Wegebau"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                m("uctTabelleKurz").Value = "WEG"
+                                                m("uctTabelleLang").Value = "Wegebau Nord"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                refused = Messages()
+                                                AdrJobs3Tests.Click(d, "bbiAbbrechen")
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "T_KLR_PROJEKT", False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.Equal({"Wegebau"}, DorlaVex.C_Data.Table("SELECT LANG FROM T_KLR_PROJEKT").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
 End Class
