@@ -102,4 +102,27 @@ Public Class SettingsJobs5Tests
         Assert.Equal({"Wegebau"}, DorlaVex.C_Data.Table("SELECT LANG FROM T_KLR_PROJEKT").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Skin_ChosenInTheAppearanceMenu_IsStoredForTheUser()
+        Dim skinBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName
+        Dim paletteBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.PaletteName
+        Dim shown As String = ""
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ' The appearance group's menu (its caption button) lists the skins; the user picks WXI.
+                                            Dim menu = AdrJobs3Tests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmAppearance")
+                                            Messages()
+                                            menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "WXI").Item.PerformClick()
+                                            shown = Messages()
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+        Finally
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = skinBefore
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.PaletteName = paletteBefore
+        End Try
+        Assert.Equal("WXI", DorlaVex.C_Data.Table("SELECT SKIN_NAME FROM USERS WHERE ID = 1").Rows(0)(0).ToString)
+        Assert.Equal("", shown)
+    End Sub
+
 End Class

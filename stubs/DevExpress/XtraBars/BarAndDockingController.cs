@@ -10,8 +10,15 @@ namespace DevExpress.XtraBars
         public DevExpress.XtraBars.Ribbon.RibbonAppearances AppearancesRibbon { get; } = new DevExpress.XtraBars.Ribbon.RibbonAppearances();
         public void BeginUpdate() { }
         public void EndUpdate() { Changed?.Invoke(this, System.EventArgs.Empty); }
-        public BarAndDockingController() { }
-        public BarAndDockingController(IContainer container) { container?.Add(this); }
+        public BarAndDockingController() { DevExpress.LookAndFeel.UserLookAndFeel.Default.StyleChanged += DefaultStyleChanged; }
+        public BarAndDockingController(IContainer container) : this() { container?.Add(this); }
+        /// <summary>A change of the default skin is a change of the controller's look and feel (it follows the default).</summary>
+        void DefaultStyleChanged(object sender, System.EventArgs e) { Changed?.Invoke(this, System.EventArgs.Empty); }
+        protected override void Dispose(bool disposing)
+        {
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.StyleChanged -= DefaultStyleChanged;
+            base.Dispose(disposing);
+        }
         public string PaintStyleName { get => _paintStyleName; set { _paintStyleName = value; Changed?.Invoke(this, System.EventArgs.Empty); } }
         string _paintStyleName = "";
         /// <summary>Raised when the paint style changes.</summary>

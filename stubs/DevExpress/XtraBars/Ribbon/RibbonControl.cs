@@ -22,6 +22,11 @@ namespace DevExpress.XtraBars.Ribbon
         public BarAndDockingController Controller { get; set; }
         /// <summary>The controller set, else one made for this ribbon.</summary>
         public BarAndDockingController GetController() { return Controller ?? (Controller = new BarAndDockingController()); }
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) Controller?.Dispose();
+            base.Dispose(disposing);
+        }
         public BarItem ExpandCollapseItem { get; } = new BarButtonItem();
         public BarItem SearchEditItem { get; } = new BarButtonItem();
         public RibbonStatusBar StatusBar { get; set; }
