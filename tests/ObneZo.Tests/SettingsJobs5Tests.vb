@@ -125,4 +125,36 @@ Public Class SettingsJobs5Tests
         Assert.Equal("", shown)
     End Sub
 
+    <Fact>
+    Public Sub SpecialTable_ImportCodesSavedFromItsNode_ATakenCombinationRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_IMP_JALVEVIA_HA_HS_ME (ORDNUNG, HA, HS, ID_T_HOLZART) VALUES (1, N'FI', N'L', 1)")
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
+                                            Sub(d)
+                                                AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                Dim dt = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHAHSME").DataSource, DataTable)
+                                                Dim row = dt.NewRow()
+                                                row("HA") = "FI" : row("HS") = "L" : row("ID_T_HOLZART") = 2
+                                                dt.Rows.Add(row)
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern") ' the stored combination twice: refused
+                                                refused = Messages()
+                                                row("HA") = "KI"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                            End Sub, failure)
+                                        Try
+                                            Dim id As Integer = 15 ' the special tables' list row of the import codes, as Bearbeiten opens it
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "SP_TABELLE", id, False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("eindeutig", refused)
+        Assert.Equal("FI L|KI L", String.Join("|", DorlaVex.C_Data.Table("SELECT HA, HS FROM TSP_IMP_JALVEVIA_HA_HS_ME ORDER BY HA").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
+    End Sub
+
 End Class
