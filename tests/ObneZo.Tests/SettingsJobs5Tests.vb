@@ -1,0 +1,160 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issue 26, audit: the parts no other test covered, opened as the main window opens them (user 1 of organisation 1) on a
+''' fresh stand-in database.
+''' </summary>
+Public Class SettingsJobs5Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("obnezo-settings5-")
+    End Sub
+
+    <Fact>
+    Public Sub Task_WithoutATitle_IsRefused()
+        Dim shown As String = ""
+        Dim failure As New List(Of Exception)
+        Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AufgabeNGEdit)(
+            Sub(d)
+                Dim save = AdrJobs3Tests.Field(Of Control)(d, "btnSave")
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(save, {EventArgs.Empty})
+                shown = Messages()
+            End Sub, failure)
+        Try
+            Global.ObneZo.F_AufgabeNGEdit.RunNew(Nothing, 0) ' as the main window's new-task item opens it
+        Finally
+            tm.Dispose()
+        End Try
+        Assert.Empty(failure)
+        Assert.Contains("FE-GL-49", shown)
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM AUFGABE").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Appearance_SavedFromTheRibbon_IsStoredForTheUser_AndShownInTheMainWindow()
+        Dim popupBefore = DevExpress.XtraEditors.WindowsFormsSettings.PopupMenuStyle
+        Dim fontBefore = DevExpress.XtraEditors.WindowsFormsSettings.DefaultFont
+        Dim advancedBefore = DevExpress.XtraGrid.Views.Grid.GridView.UseAdvancedCustomizationForm
+        Dim filterShown As Boolean, shown As String = ""
+        Dim failure As New List(Of Exception)
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "ADR")
+                                            Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AppAussehen)(
+                                                Sub(d)
+                                                    AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                    AdrJobs3Tests.Field(Of Object)(AdrJobs3Tests.Field(Of Object)(d, "ucAppAussehen"), "uccGridCustomFindpanel").ValueChecked = True
+                                                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                End Sub, failure)
+                                            Messages()
+                                            Try
+                                                AdrJobs3Tests.Click(f, "bbiAppAussehen")
+                                            Finally
+                                                tm.Dispose()
+                                            End Try
+                                            shown = Messages()
+                                            filterShown = AdrJobs3Tests.Field(Of Control)(f, "gcGridFilter").Visible
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+        Finally
+            DevExpress.XtraEditors.WindowsFormsSettings.PopupMenuStyle = popupBefore
+            DevExpress.XtraEditors.WindowsFormsSettings.DefaultFont = fontBefore
+            DevExpress.XtraGrid.Views.Grid.GridView.UseAdvancedCustomizationForm = advancedBefore
+        End Try
+        Assert.Empty(failure)
+        Assert.Equal(1, Convert.ToInt32(DorlaVex.C_Data.Table("SELECT GRID_CUST_FIND_PANEL FROM USERS_LAYOUT WHERE ID_USERS = 1").Rows(0)(0)))
+        Assert.True(filterShown)
+        Assert.Equal("", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CostProject_SavedFromItsNode_ATakenShortNameRefused()
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_KLR_PROJEKT)(
+                                            Sub(d)
+                                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                m("uctTabelleKurz").Value = "WEG"
+                                                m("uctTabelleLang").Value = "Wegebau"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                m("uctTabelleKurz").Value = "WEG"
+                                                m("uctTabelleLang").Value = "Wegebau Nord"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                refused = Messages()
+                                                AdrJobs3Tests.Click(d, "bbiAbbrechen")
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "T_KLR_PROJEKT", False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.Equal({"Wegebau"}, DorlaVex.C_Data.Table("SELECT LANG FROM T_KLR_PROJEKT").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Skin_ChosenInTheAppearanceMenu_IsStoredForTheUser()
+        Dim skinBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName
+        Dim paletteBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.PaletteName
+        Dim shown As String = ""
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ' The appearance group's menu (its caption button) lists the skins; the user picks WXI.
+                                            Dim menu = AdrJobs3Tests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmAppearance")
+                                            Messages()
+                                            menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "WXI").Item.PerformClick()
+                                            shown = Messages()
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+        Finally
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = skinBefore
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.PaletteName = paletteBefore
+        End Try
+        Assert.Equal("WXI", DorlaVex.C_Data.Table("SELECT SKIN_NAME FROM USERS WHERE ID = 1").Rows(0)(0).ToString)
+        Assert.Equal("", shown)
+    End Sub
+
+    <Fact>
+    Public Sub SpecialTable_ImportCodesSavedFromItsNode_ATakenCombinationRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_IMP_JALVEVIA_HA_HS_ME (ORDNUNG, HA, HS, ID_T_HOLZART) VALUES (1, N'FI', N'L', 1)")
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
+                                            Sub(d)
+                                                AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                Dim dt = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHAHSME").DataSource, DataTable)
+                                                Dim row = dt.NewRow()
+                                                row("HA") = "FI" : row("HS") = "L" : row("ID_T_HOLZART") = 2
+                                                dt.Rows.Add(row)
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern") ' the stored combination twice: refused
+                                                refused = Messages()
+                                                row("HA") = "KI"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                            End Sub, failure)
+                                        Try
+                                            Dim id As Integer = 15 ' the special tables' list row of the import codes, as Bearbeiten opens it
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "SP_TABELLE", id, False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("eindeutig", refused)
+        Assert.Equal("FI L|KI L", String.Join("|", DorlaVex.C_Data.Table("SELECT HA, HS FROM TSP_IMP_JALVEVIA_HA_HS_ME ORDER BY HA").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
+    End Sub
+
+End Class
