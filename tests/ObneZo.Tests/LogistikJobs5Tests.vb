@@ -1,0 +1,58 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issues 22 and 24, what no earlier test covered: the main window's copy of transport orders, delivery notes and delivery
+''' confirmations, run as the main window runs it on rows the tests make, behind the licence check.
+''' </summary>
+Public Class LogistikJobs5Tests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("logistik-jobs5-")
+    End Sub
+
+    Private Shared Function Rows(ByVal pSql As String) As String()
+        Return DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Copy_OnTheTransportOrderDeliveryNoteAndConfirmationNodes_MakesANumberedCopyOfTheSelected()
+        For Each q In {"INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1), (N'LIEFERSCHEIN', N'LS-XXX', 0, 1), (N'ANLIEFERBESTAETIGUNG', N'DC-XXX', 0, 1)",
+                       "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'LS-001', 1, 18, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG) VALUES (1, 18, 1)",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'DC-001', 1, 40, 0, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The count asked for: 1.
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault(Function(o) o.Visible)
+                                If box Is Nothing Then Exit Sub
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 1
+                                box.DialogResult = DialogResult.OK
+                            End Sub
+        tm.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    For Each n In {"TRANS_AUF", "LIEFERSCHEIN", "ANLIEFERBESTAETIGUNG"}
+                        ImportJobsTests.FocusNode(f, n)
+                        CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                        LogistikJobsTests.Click(f, "bbiCopy")
+                    Next
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            tm.Dispose()
+        End Try
+        Assert.Equal({"TA-001|25", "TA-002|25"}, Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"LS-001|18", "LS-002|18"}, Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
+        Assert.Equal({"1|18", "2|18"}, Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
+        Assert.Equal({"DC-001|40", "DC-002|40"}, Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+    End Sub
+
+End Class
