@@ -55,4 +55,59 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"DC-001|40", "DC-002|40"}, Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub NoticesSerialChange_HeaderData_SetOnEveryTickedNotice()
+        For Each q In {"INSERT INTO T_LIEFERART (KURZ, LANG) VALUES (N'FH', N'frei Halde')",
+                       "INSERT INTO BM_KOPF (NAME, KAUFNUMMER, ID_ACL) VALUES (N'BM-1', N'K-1', 1), (N'BM-2', N'K-2', 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' In the header page the serial change opens: the delivery type set and saved.
+        Dim failure As Exception = Nothing
+        Dim tk As New Timer With {.Interval = 200}
+        AddHandler tk.Tick, Sub()
+                                Dim h = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraForm)().FirstOrDefault(Function(o) o.Visible AndAlso o.Controls.OfType(Of Global.ObneZo.ucKopfBM_edit)().Any())
+                                If h Is Nothing Then Exit Sub
+                                tk.Stop()
+                                Try
+                                    Dim uc = h.Controls.OfType(Of Global.ObneZo.ucKopfBM_edit)().Single()
+                                    LogistikJobsTests.M(uc, "uchLieferart").ValueID = "1"
+                                    LogistikJobsTests.Click(uc, "bbiSpeichern")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                If h.Visible Then h.Close()
+                            End Sub
+        ' The serial change's header data item on all its notices.
+        Dim ts As New Timer With {.Interval = 200}
+        AddHandler ts.Tick, Sub()
+                                Dim s = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_SerienAnderung)().FirstOrDefault(Function(o) o.Visible)
+                                If s Is Nothing Then Exit Sub
+                                ts.Stop()
+                                Try
+                                    LogistikJobsTests.Click(s, "bbiAlle")
+                                    tk.Start()
+                                    LogistikJobsTests.Click(s, "bbiKopfdaten")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                s.Close()
+                            End Sub
+        ts.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "BM")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiSeriendruck")
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            ts.Dispose()
+            tk.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the serial change; messages: " & Messages(), failure)
+        Assert.Equal({"K-1|1", "K-2|1"}, Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
+    End Sub
+
 End Class
