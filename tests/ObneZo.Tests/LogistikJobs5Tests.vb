@@ -3,7 +3,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Issues 22 and 24, what no earlier test covered: the main window's copy of transport orders, delivery notes and delivery
-''' confirmations, run as the main window runs it on rows the tests make, behind the licence check.
+''' confirmations, the notices' serial change of their header data, the copy of timber entries into another list; run as the
+''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs5Tests
     Inherits MainWindowTest
@@ -108,6 +109,56 @@ Public Class LogistikJobs5Tests
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the serial change; messages: " & Messages(), failure)
         Assert.Equal({"K-1|1", "K-2|1"}, Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub TimberEntries_CopiedFromTheSelectedList_IntoTheChosenOne_OnTheirPile()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5), (1, N'2', 1, 2, 8, 8)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The entries of the selected list taken on as the selection window offers them; the list Hieb 2 chosen as target.
+        Dim failure As Exception = Nothing
+        Dim seen As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible AndAlso Not seen.Contains(w)).ToList()
+                                       If x.Name = "F_IZ_Ribb" Then
+                                           seen.Add(x)
+                                           LogistikJobsTests.Click(x, "bbiWeiter")
+                                       ElseIf TypeOf x Is ObraBex.GridHelp Then
+                                           seen.Add(x)
+                                           Dim g = CType(LogistikJobsTests.M(x, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                           g.ClearSelection()
+                                           g.SelectRow(Enumerable.Range(0, g.DataRowCount).Single(Function(h) CInt(g.GetDataRow(h)(0)) = 2))
+                                           x.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "HAB")
+                    Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                    gv.ClearSelection()
+                    gv.SelectRow(Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1))
+                    LogistikJobsTests.Click(f, "bbiHDSCopy")
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the copy; messages: " & Messages(), failure)
+        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
     End Sub
 
 End Class
