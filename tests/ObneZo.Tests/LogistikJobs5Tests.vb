@@ -9,6 +9,11 @@ Imports Xunit
 Public Class LogistikJobs5Tests
     Inherits MainWindowTest
 
+    ''' <summary>The forms' map names the entry assembly: ZenroRaTests gives the runner's domain one.</summary>
+    Shared Sub New()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+    End Sub
+
     Public Sub New()
         MyBase.New("logistik-jobs5-")
     End Sub
@@ -159,6 +164,50 @@ Public Class LogistikJobs5Tests
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the copy; messages: " & Messages(), failure)
         Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryConfirmation_FromTheNodesNew_WithoutItsRequiredFields_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'ANLIEFERBESTAETIGUNG', N'DC-XXX', 0, 1)")
+        Dim failure As Exception = Nothing
+        Dim shown As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   shown = Messages()
+                                   LogistikJobsTests.Click(d, "bbiAbbrechen")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               If d.Visible Then d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "ANLIEFERBESTAETIGUNG")
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(f, "ANLIEFERBESTAETIGUNG", 0)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("FE-GL-49", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANLIEFERBESTAETIGUNG").Rows.Count)
     End Sub
 
 End Class
