@@ -369,7 +369,7 @@ Partial Public Class F_Main_Ribb
         End Select
     End Sub
 
-    Private Sub bbiLogistikNeuAusVorlage_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bbiLogistikNeuAusVorlage_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLogistikNeuAusVorlage.ItemClick
         Dim selIDs As String = GetSelectedIDs(True)
         Dim ID As Integer = 0
         Dim nodeKey As String = tlSelNodeKey()

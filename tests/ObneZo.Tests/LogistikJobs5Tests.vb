@@ -210,4 +210,45 @@ Public Class LogistikJobs5Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANLIEFERBESTAETIGUNG").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub TransportOrder_NewFromTemplate_OnTheTemplateNode_NumberedAndOpened()
+        For Each q In {"INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1)",
+                       "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'Vorlage Nord', 25, 1, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim opened As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               opened = True
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "TRANS_AUF_VORLAGE")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiLogistikNeuAusVorlage")
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().Any(Function(o) o.Visible)
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        Assert.True(opened)
+        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+    End Sub
+
 End Class
