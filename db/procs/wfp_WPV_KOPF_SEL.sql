@@ -1,10 +1,12 @@
--- wfp_WPV_KOPF_SEL @ID_WPV: the header of a forest-care contract with its forestry year, owner and category.
+-- wfp_WPV_KOPF_SEL @ID_WPV: the header of a forest-care contract with its forestry year, owner and category; for a new
+-- contract (@ID_WPV 0) one empty row, which F_Waldpflegevertrag.RefreshKopf reads as it opens.
 SELECT WPV_KOPF.ID, WPV_KOPF.NUMMER, WPV_KOPF.BEMERKUNG, WPV_KOPF.LAUFZEITBEGINN, WPV_KOPF.LAUFZEITENDE,
        WPV_KOPF.ID_T_FWJ, T_FWJ.KURZ, T_FWJ.LANG,
        WPV_KOPF.ID_ADR, ADR.NUMMER AS WB_NUM, ADR.KURZBEZEICHNUNG,
        WPV_KOPF.ID_T_KAT_WPV, T_KAT_WPV.KURZ AS T_KAT_WPV_KURZ, T_KAT_WPV.LANG AS T_KAT_WPV_LANG
-FROM WPV_KOPF
+FROM (SELECT 1 AS ONE_ROW) S
+LEFT JOIN WPV_KOPF ON WPV_KOPF.ID = @ID_WPV
 LEFT JOIN T_FWJ ON T_FWJ.ID = WPV_KOPF.ID_T_FWJ
 LEFT JOIN ADR ON ADR.ID = WPV_KOPF.ID_ADR
 LEFT JOIN T_KAT_WPV ON T_KAT_WPV.ID = WPV_KOPF.ID_T_KAT_WPV
-WHERE WPV_KOPF.ID = @ID_WPV;
+WHERE @ID_WPV = 0 OR WPV_KOPF.ID IS NOT NULL;

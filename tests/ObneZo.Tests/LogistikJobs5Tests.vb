@@ -251,4 +251,61 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub ForestCareContract_FromTheNodesNew_Saved_ANumberTheOwnerHasThatYearRefused()
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Wald Ost', N'Wald Ost')",
+                       "INSERT INTO T_FWJ (KURZ) VALUES (N'2026')",
+                       "INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_T_FWJ) VALUES (N'W-1', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' A new contract W-2 of the owner saved; then given the number W-1, which the owner's other contract of that year has.
+        Dim failure As Exception = Nothing
+        Dim shown As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   LogistikJobsTests.M(d, "uctNummer").Value = "W-2"
+                                   For Each p In {"uchWaldbesitzer:10", "uchFWJ:2026"}
+                                       LogistikJobsTests.M(d, p.Split(":"c)(0)).ValueID = "1"
+                                       LogistikJobsTests.M(d, p.Split(":"c)(0)).Value = p.Split(":"c)(1)
+                                   Next
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   LogistikJobsTests.Click(d, "bbiBearbeiten")
+                                   LogistikJobsTests.M(d, "uctNummer").Value = "W-1"
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   shown = Messages()
+                                   LogistikJobsTests.Click(d, "bbiAbbrechen")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               If d.Visible Then d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "WALDPFLEGEVERTRAGE")
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(f, "WALDPFLEGEVERTRAGE", 0)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("FE-VE-01", shown)
+        Assert.Equal({"W-1|1|1", "W-2|1|1"}, Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
+    End Sub
+
 End Class
