@@ -308,4 +308,19 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"W-1|1|1", "W-2|1|1"}, Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub AcceptanceSlip_ListedOnItsNode()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'AN-001', 25, 0, 1)")
+        Dim listed As String = ""
+        Dim failures = InMainWindow(
+            Function(f)
+                ImportJobsTests.FocusNode(f, "ANNAHMESCHEIN")
+                Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                listed = String.Join(" ", Enumerable.Range(0, gv.DataRowCount).Select(Function(h) gv.GetDataRow(h)("ID").ToString))
+                Return New List(Of String)
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.Equal("1", listed)
+    End Sub
+
 End Class
