@@ -1,0 +1,326 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Issues 22 and 24, what no earlier test covered: the main window's copy of transport orders, delivery notes and delivery
+''' confirmations, the notices' serial change of their header data, the copy of timber entries into another list; run as the
+''' main window runs them on rows the tests make, behind the licence check.
+''' </summary>
+Public Class LogistikJobs5Tests
+    Inherits MainWindowTest
+
+    ''' <summary>The forms' map names the entry assembly: ZenroRaTests gives the runner's domain one.</summary>
+    Shared Sub New()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle)
+    End Sub
+
+    Public Sub New()
+        MyBase.New("logistik-jobs5-")
+    End Sub
+
+    Private Shared Function Rows(ByVal pSql As String) As String()
+        Return DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Copy_OnTheTransportOrderDeliveryNoteAndConfirmationNodes_MakesANumberedCopyOfTheSelected()
+        For Each q In {"INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1), (N'LIEFERSCHEIN', N'LS-XXX', 0, 1), (N'ANLIEFERBESTAETIGUNG', N'DC-XXX', 0, 1)",
+                       "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'LS-001', 1, 18, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG) VALUES (1, 18, 1)",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'DC-001', 1, 40, 0, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The count asked for: 1.
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault(Function(o) o.Visible)
+                                If box Is Nothing Then Exit Sub
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 1
+                                box.DialogResult = DialogResult.OK
+                            End Sub
+        tm.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    For Each n In {"TRANS_AUF", "LIEFERSCHEIN", "ANLIEFERBESTAETIGUNG"}
+                        ImportJobsTests.FocusNode(f, n)
+                        CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                        LogistikJobsTests.Click(f, "bbiCopy")
+                    Next
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            tm.Dispose()
+        End Try
+        Assert.Equal({"TA-001|25", "TA-002|25"}, Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"LS-001|18", "LS-002|18"}, Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
+        Assert.Equal({"1|18", "2|18"}, Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
+        Assert.Equal({"DC-001|40", "DC-002|40"}, Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub NoticesSerialChange_HeaderData_SetOnEveryTickedNotice()
+        For Each q In {"INSERT INTO T_LIEFERART (KURZ, LANG) VALUES (N'FH', N'frei Halde')",
+                       "INSERT INTO BM_KOPF (NAME, KAUFNUMMER, ID_ACL) VALUES (N'BM-1', N'K-1', 1), (N'BM-2', N'K-2', 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' In the header page the serial change opens: the delivery type set and saved.
+        Dim failure As Exception = Nothing
+        Dim tk As New Timer With {.Interval = 200}
+        AddHandler tk.Tick, Sub()
+                                Dim h = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraForm)().FirstOrDefault(Function(o) o.Visible AndAlso o.Controls.OfType(Of Global.ObneZo.ucKopfBM_edit)().Any())
+                                If h Is Nothing Then Exit Sub
+                                tk.Stop()
+                                Try
+                                    Dim uc = h.Controls.OfType(Of Global.ObneZo.ucKopfBM_edit)().Single()
+                                    LogistikJobsTests.M(uc, "uchLieferart").ValueID = "1"
+                                    LogistikJobsTests.Click(uc, "bbiSpeichern")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                If h.Visible Then h.Close()
+                            End Sub
+        ' The serial change's header data item on all its notices.
+        Dim ts As New Timer With {.Interval = 200}
+        AddHandler ts.Tick, Sub()
+                                Dim s = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_SerienAnderung)().FirstOrDefault(Function(o) o.Visible)
+                                If s Is Nothing Then Exit Sub
+                                ts.Stop()
+                                Try
+                                    LogistikJobsTests.Click(s, "bbiAlle")
+                                    tk.Start()
+                                    LogistikJobsTests.Click(s, "bbiKopfdaten")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                s.Close()
+                            End Sub
+        ts.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "BM")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiSeriendruck")
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            ts.Dispose()
+            tk.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the serial change; messages: " & Messages(), failure)
+        Assert.Equal({"K-1|1", "K-2|1"}, Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub TimberEntries_CopiedFromTheSelectedList_IntoTheChosenOne_OnTheirPile()
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5), (1, N'2', 1, 2, 8, 8)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The entries of the selected list taken on as the selection window offers them; the list Hieb 2 chosen as target.
+        Dim failure As Exception = Nothing
+        Dim seen As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Try
+                                   For Each x In Application.OpenForms.OfType(Of Form)().Where(Function(w) w.Visible AndAlso Not seen.Contains(w)).ToList()
+                                       If x.Name = "F_IZ_Ribb" Then
+                                           seen.Add(x)
+                                           LogistikJobsTests.Click(x, "bbiWeiter")
+                                       ElseIf TypeOf x Is ObraBex.GridHelp Then
+                                           seen.Add(x)
+                                           Dim g = CType(LogistikJobsTests.M(x, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                           g.ClearSelection()
+                                           g.SelectRow(Enumerable.Range(0, g.DataRowCount).Single(Function(h) CInt(g.GetDataRow(h)(0)) = 2))
+                                           x.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                                   t.Stop()
+                               End Try
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "HAB")
+                    Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                    gv.ClearSelection()
+                    gv.SelectRow(Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1))
+                    LogistikJobsTests.Click(f, "bbiHDSCopy")
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the copy; messages: " & Messages(), failure)
+        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryConfirmation_FromTheNodesNew_WithoutItsRequiredFields_IsRefusedWithItsMessage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'ANLIEFERBESTAETIGUNG', N'DC-XXX', 0, 1)")
+        Dim failure As Exception = Nothing
+        Dim shown As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   shown = Messages()
+                                   LogistikJobsTests.Click(d, "bbiAbbrechen")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               If d.Visible Then d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "ANLIEFERBESTAETIGUNG")
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(f, "ANLIEFERBESTAETIGUNG", 0)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("FE-GL-49", shown)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANLIEFERBESTAETIGUNG").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TransportOrder_NewFromTemplate_OnTheTemplateNode_NumberedAndOpened()
+        For Each q In {"INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1)",
+                       "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'Vorlage Nord', 25, 1, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim opened As Boolean
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               opened = True
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "TRANS_AUF_VORLAGE")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiLogistikNeuAusVorlage")
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().Any(Function(o) o.Visible)
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        Assert.True(opened)
+        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub ForestCareContract_FromTheNodesNew_Saved_ANumberTheOwnerHasThatYearRefused()
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Wald Ost', N'Wald Ost')",
+                       "INSERT INTO T_FWJ (KURZ) VALUES (N'2026')",
+                       "INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_T_FWJ) VALUES (N'W-1', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' A new contract W-2 of the owner saved; then given the number W-1, which the owner's other contract of that year has.
+        Dim failure As Exception = Nothing
+        Dim shown As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   LogistikJobsTests.M(d, "uctNummer").Value = "W-2"
+                                   For Each p In {"uchWaldbesitzer:10", "uchFWJ:2026"}
+                                       LogistikJobsTests.M(d, p.Split(":"c)(0)).ValueID = "1"
+                                       LogistikJobsTests.M(d, p.Split(":"c)(0)).Value = p.Split(":"c)(1)
+                                   Next
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   LogistikJobsTests.Click(d, "bbiBearbeiten")
+                                   LogistikJobsTests.M(d, "uctNummer").Value = "W-1"
+                                   LogistikJobsTests.Click(d, "bbiSpeichern")
+                                   shown = Messages()
+                                   LogistikJobsTests.Click(d, "bbiAbbrechen")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               If d.Visible Then d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "WALDPFLEGEVERTRAGE")
+                    Global.ObneZo.C_Main_TreeView.tsb_Neu(f, "WALDPFLEGEVERTRAGE", 0)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("FE-VE-01", shown)
+        Assert.Equal({"W-1|1|1", "W-2|1|1"}, Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub AcceptanceSlip_ListedOnItsNode()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'AN-001', 25, 0, 1)")
+        Dim listed As String = ""
+        Dim failures = InMainWindow(
+            Function(f)
+                ImportJobsTests.FocusNode(f, "ANNAHMESCHEIN")
+                Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                listed = String.Join(" ", Enumerable.Range(0, gv.DataRowCount).Select(Function(h) gv.GetDataRow(h)("ID").ToString))
+                Return New List(Of String)
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.Equal("1", listed)
+    End Sub
+
+End Class
