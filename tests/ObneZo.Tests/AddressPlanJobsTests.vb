@@ -164,4 +164,39 @@ Public Class AddressPlanJobsTests
         Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1"}, listed)
     End Sub
 
+    <Fact>
+    Public Sub STEHIMPAPR_ANumberInUse_IsReadInUnderAnother_ATakenOneRefused()
+        For Each s In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')", "INSERT INTO T_STEH_BHD_STUFEN (BHD, STUFE) VALUES (N'30', N'3')",
+                       "INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL) VALUES (N'P1', 1), (N'P2', 1)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        IO.File.WriteAllText(Path.Combine(_dir, "PFAD_STEH", "P1.WFP"), String.Join(vbCrLf, {"""0A"",""WR1"",""FI"",""7""",
+                             """1A"",""P1"",1,""2026-05-04"",""WR1""" & String.Concat(Enumerable.Repeat(",""""", 16)), """1B"",""FI"",30,0,5,2.5,"""","""",""A1"""}))
+        Dim shown As New List(Of String)
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_Steh_Imp)().FirstOrDefault(Function(w) w.Visible)
+                                    If d Is Nothing Then Exit Sub
+                                    answer.Stop()
+                                    For Each n In {"P2", "P3"}
+                                        M(d, "uctNummer").Value = n
+                                        CType(M(d, "sbOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                        shown.Add(Messages())
+                                    Next
+                                End Sub
+        Try
+            answer.Start()
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "STEHIMPAPR")
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Finally
+            answer.Dispose()
+        End Try
+        Assert.True(shown.Count = 2 AndAlso shown(0).Contains("Die Protokollnummer existiert bereits!") AndAlso shown(1) = "", String.Join("|", shown))
+        Assert.Equal(3L, CLng(DorlaVex.C_Data.Table("SELECT ID_STEH_PROTOKOLL_KOPF FROM STEH_PROTOKOLL").Rows(0)(0)))
+        Assert.Equal("P3", DorlaVex.C_Data.Table("SELECT NUMMER FROM STEH_PROTOKOLL_KOPF WHERE ID = 3").Rows(0)(0))
+    End Sub
+
 End Class
