@@ -199,4 +199,56 @@ Public Class AddressPlanJobsTests
         Assert.Equal("P3", DorlaVex.C_Data.Table("SELECT NUMMER FROM STEH_PROTOKOLL_KOPF WHERE ID = 3").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub TERMINPLAN_AClosedOrderDroppedOnAWorkersDay_IsRefused()
+        For Each s In {"INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
+                       "INSERT INTO ADR_ARB_LOHN_LOHNGRUPPE (ID_ADR, DATUM_VON) VALUES (1, '2020-01-01')",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, DATUM_ABSCHLIESEN) VALUES (N'A-1', N'Pflege', '2026-01-05')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim taken As Boolean = True
+        Dim failures = InMainWindow(Function(f)
+                                        AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "TERMINPLAN", False),
+                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Terminplan)(Sub(w)
+                                                                                                   Click(w, "bbiBearbeiten")
+                                                                                                   taken = CBool(w.GetType().GetMethod("HandleTerminPlanAdd", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(w, {New Global.ObneZo.PlanItem(1, 1), Date.Today}))
+                                                                                                   Click(w, "bbiSpeichern")
+                                                                                                   w.Close()
+                                                                                               End Sub))
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.False(taken)
+        Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM TERMIN_PLAN").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub IMPORTWFP_ATargetListNameOverFiftyCharacters_IsRefused()
+        For Each s In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')", "INSERT INTO T_ME (KURZ, LANG, FM, RM, MWH, TRANSP) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0)",
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTWFP', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim file As String = Path.Combine(_dir, "PFAD_WFP", "W1.WFP")
+        IO.File.WriteAllText(file, String.Join(vbCrLf, {"""1A"",""W1"",""04.05.2026""", """0A"","""",""1"",""FI"","""","""","""","""","""","""","""","""",""3"",""2.5"""}))
+        Dim shown As String = ""
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "IMPORTWFP")
+                                        ImportJobsTests.ReadIn(f, file)
+                                        Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_WFP)().Single()
+                                        Try
+                                            CType(M(fi, "gvImpFile"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "ZIEL", New String("W"c, 51))
+                                            Click(fi, "bbiImport")
+                                            Application.DoEvents()
+                                            shown = Messages()
+                                        Finally
+                                            fi.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.True(shown.Contains("FE-GL-35"), shown)
+        Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB_KOPF").Rows(0)(0)))
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
 End Class
