@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11), the
-''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P13), as the main window opens them, behind
+''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P10, P13), as the main window opens them, behind
 ''' the licence check, on rows and files the tests make.
 ''' </summary>
 Public Class AddressPlanJobsTests
@@ -145,14 +145,16 @@ Public Class AddressPlanJobsTests
                        "INSERT INTO T_LAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Werk', 0)",
                        "INSERT INTO T_LAGERGRUPPE (KURZ, ID_T_LAGERBEREICH, UNZULASSIG) VALUES (N'Halle', 1, 0)",
                        "INSERT INTO T_LAGER (KURZ, ID_T_LAGERGRUPPE, UNZULASSIG) VALUES (N'Hof', 1, 0)",
-                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, MENGE_ZUGANG) VALUES (1, 10)"}
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, MENGE_ZUGANG) VALUES (1, 10)",
+                       "INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
+                       "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-1', 1, 1, 1)"}
             DorlaVex.C_Data.ExecuteSQL(s)
         Next
         DorlaVex.C_Data.ExecuteSQL("UPDATE ZEIT_ERFASSUNG SET DATUM_BUCHUNG = @D", {DorlaVex.C_Data.ParBindDate("D", Date.Today)})
         Dim listed As New List(Of String)
         Dim failures = InMainWindow(Function(f)
                                         Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
-                                        For Each n In {"AUFTRAGE", "ZEITERFASSUNG", "LEIST_FOERDER", "STEH", "HOLZLAGER_GRUPPE1", "LAGER_GRUPPE1"}
+                                        For Each n In {"AUFTRAGE", "ZEITERFASSUNG", "LEIST_FOERDER", "STEH", "HOLZLAGER_GRUPPE1", "LAGER_GRUPPE1", "EUDR"}
                                             ImportJobsTests.FocusNode(f, n)
                                             listed.Add(n & " " & String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetRowCellValue(i, "ID").ToString)))
                                         Next
@@ -161,7 +163,7 @@ Public Class AddressPlanJobsTests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Dim shown = Messages()
         Assert.False(shown.Contains("FE-"), shown) ' (the main window's closing asks SI-GL-04)
-        Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1"}, listed)
+        Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1", "EUDR 1"}, listed)
     End Sub
 
     <Fact>
