@@ -5,8 +5,9 @@ Imports Xunit
 
 ''' <summary>
 ''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the cadastral queries' GPX import (P11), the
-''' employees' overview (P14) and the planning nodes' lists (P1, P5, P6, P8, P9, P10, P13), as the main window opens them, behind
-''' the licence check, on rows and files the tests make.
+''' employees' overview (P14), the planning nodes' lists (P1, P5, P6, P8, P9, P10, P13), the recorder's protocol read in under
+''' another number (I7), the crew schedule's and the WFP import's refusals (P7, I3) and a stock booking changed (P8), as the
+''' main window opens them, behind the licence check, on rows and files the tests make.
 ''' </summary>
 Public Class AddressPlanJobsTests
     Inherits MainWindowTest
@@ -251,6 +252,51 @@ Public Class AddressPlanJobsTests
         Assert.True(shown.Contains("FE-GL-35"), shown)
         Assert.Equal(0L, CLng(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB_KOPF").Rows(0)(0)))
         Assert.True(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub LAGER_GRUPPE_AStockBookingOpenedFromItsStore_Changed()
+        For Each s In {"INSERT INTO T_LAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Werk', 0)",
+                       "INSERT INTO T_LAGERGRUPPE (KURZ, ID_T_LAGERBEREICH, UNZULASSIG) VALUES (N'Halle', 1, 0)",
+                       "INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_ME, ID_T_LAGERGRUPPE, UNZULASSIG) VALUES (N'Quelle', 1, 1, 0), (N'Ziel', 1, 1, 0)",
+                       "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
+                       "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (2, 1)",
+                       "INSERT INTO LAGERBUCHUNG_KOPF (ID_T_LAGER, ID_ACL) VALUES (2, 1)",
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')",
+                       "INSERT INTO LAGERBUCHUNG (ID_LAGERBUCHUNG_KOPF, ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 2, 1, 4, 5, '2026-01-05')",
+                       "INSERT INTO LAGERBUCHUNG (ID_LAGERBUCHUNG_KOPF, ID_T_LAGER, ID_T_WARENKATALOG_ABGANG, MENGE_ABGANG, PREIS_EINH_ABGANG, DATUM_BUCHUNG) VALUES (1, 1, 1, 4, 5, '2026-01-05')",
+                       "INSERT INTO LAGERBUCHUNG_VON_ZU (ID_LAGERBUCHUNG_VON, ID_LAGERBUCHUNG_ZU) VALUES (3, 2)"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim open = Sub(w As Form, pGrid As String)
+                       CType(M(w, pGrid), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                       w.GetType().GetMethod("OpenRowClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(w, Nothing)
+                       w.Close()
+                   End Sub
+        Dim failures = InMainWindow(Function(f)
+                                        AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "LAGER_GRUPPE1", 2, False),
+                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager)(Sub(w)
+                                                                                         M(w, "beiBuchungen").EditValue = New Date(2026, 1, 1) ' the bookings since
+                                                                                         open(w, "gvZugang")
+                                                                                     End Sub),
+                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) open(w, "gvLager")),
+                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
+                                                                                                      CType(M(w, "gvLager"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                                                                                                      Click(w, "bbiBearbeiten")
+                                                                                                      Dim menge = M(w, "ucnMenge1") ' typed in and left, as a user does
+                                                                                                      M(menge, "txtValue").Text = "6"
+                                                                                                      menge.GetType().GetMethod("Valid", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(menge, {True})
+                                                                                                      Click(w, "bbiSpeichern")
+                                                                                                      w.Close()
+                                                                                                  End Sub))
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim shown = Messages()
+        Assert.False(shown.Contains("FE-"), shown)
+        Dim t = DorlaVex.C_Data.Table("SELECT MENGE_ZUGANG, MENGE_ABGANG FROM LAGERBUCHUNG WHERE ID IN (2, 3) ORDER BY ID")
+        Assert.Equal({6D, 6D}, {CDec(t.Rows(0)(0)), CDec(t.Rows(1)(1))})
     End Sub
 
 End Class
