@@ -186,6 +186,7 @@ Public Class AddressPlanJobsTests
                                         CType(M(d, "sbOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                                         shown.Add(Messages())
                                     Next
+                                    If d.Visible Then d.Close() ' both refused: closed, not left waiting
                                 End Sub
         Try
             answer.Start()
