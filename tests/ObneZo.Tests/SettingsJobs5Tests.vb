@@ -157,4 +157,40 @@ Public Class SettingsJobs5Tests
         Assert.Equal("FI L|KI L", String.Join("|", DorlaVex.C_Data.Table("SELECT HA, HS FROM TSP_IMP_JALVEVIA_HA_HS_ME ORDER BY HA").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
     End Sub
 
+    <Fact>
+    Public Sub District_SavedFromItsNode_ATakenOneRefused()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
+                                            Sub(d)
+                                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                                Try
+                                                    For Each i In {1, 2} ' the second time the same district again
+                                                        AdrJobs3Tests.Click(d, "bbiNeu")
+                                                        m("uctGemarkung").Value = "Hohenau"
+                                                        m("uctGemeinde").Value = "Hohenau"
+                                                        m("uctGemarkungKnzhl").Value = "06105"
+                                                        m("uctFlurstuck").Value = "12/1"
+                                                        AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                    Next
+                                                    refused = Messages()
+                                                Finally
+                                                    AdrJobs3Tests.Click(d, "bbiAbbrechen") ' else closing asks to save, is answered Yes and stays open
+                                                End Try
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "T_GEMARKUNG", False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.Equal("Hohenau 12/1", String.Join("|", DorlaVex.C_Data.Table("SELECT GEMARKUNG, FLURSTUECK FROM T_GEMARKUNG").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
+    End Sub
+
 End Class
