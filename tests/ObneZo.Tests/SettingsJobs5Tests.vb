@@ -193,4 +193,26 @@ Public Class SettingsJobs5Tests
         Assert.Equal("Hohenau 12/1", String.Join("|", DorlaVex.C_Data.Table("SELECT GEMARKUNG, FLURSTUECK FROM T_GEMARKUNG").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
     End Sub
 
+    <Fact>
+    Public Sub HtmlPreview_ShowsTheFocusedAddress()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, MATCHCODE, NAME) VALUES (N'4711', N'Forstgut Ebner', N'EBNER', N'Ebner')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MIDETOR32_DOKUMENTE (ID_ADR, ART, DOC_NUMMER) SELECT ID, N'Gutschrift', N'GS-17' FROM ADR WHERE NUMMER = N'4711'")
+        Dim shown As String = "", said As String = ""
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        gv.FocusedRowHandle = gv.LocateByValue("KURZBEZEICHNUNG", "Forstgut Ebner")
+                                        Messages()
+                                        AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarCheckItem)(f, "bciHtmlPreview").Checked = True
+                                        shown = AdrJobs3Tests.Field(Of DevExpress.XtraEditors.HtmlContentControl)(AdrJobs3Tests.Field(Of Object)(f, "ucDataPreview"), "cHTML").HtmlTemplate.Template
+                                        said = Messages()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Contains("Forstgut Ebner", shown)
+        Assert.Contains("EBNER", shown)
+        Assert.Equal("", said)
+        Assert.Contains("card-area", shown) ' the receipts section (its cards are drawn empty: the preview's card content is "")
+    End Sub
+
 End Class

@@ -42,10 +42,11 @@ Namespace GenDataPreview
         List = 3
         Table = 4
         CustomSQL = 5
-        ''' <summary>Kinds the main window's preview (028 ucHtmlPreview) names: a head of fields, a list of fields, an empty spacer.</summary>
-        Header = 6
-        FieldList = 7
+        ''' <summary>An empty spacer, a kind the main window's preview (028 ucHtmlPreview) names.</summary>
         Spacer = 8
+        ''' <summary>The names the main window's preview (028 ucHtmlPreview) gives the field and text kinds: a head of fields, a list of fields.</summary>
+        Header = Field
+        FieldList = Text
         ''' <summary>Other names of the same kinds, as the preview editor (028 F_HtmlPreviewEdit) names them.</summary>
         [Default] = Field
         GridViewSqlSection = Field
