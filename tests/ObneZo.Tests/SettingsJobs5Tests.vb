@@ -215,4 +215,25 @@ Public Class SettingsJobs5Tests
         Assert.Contains("card-area", shown) ' the receipts section (its cards are drawn empty: the preview's card content is "")
     End Sub
 
+    <Fact>
+    Public Sub GridPrintPreview_HoldsTheNodesRows()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'4712', N'Sägewerk Moser', N'Moser')")
+        Dim shown As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR")
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(
+                                            Sub(d) shown = AdrJobs3Tests.Field(Of TextBox)(d, "Box").Text, failure)
+                                        Try
+                                            AdrJobs3Tests.Click(f, "bbiPrintPreview")
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("Sägewerk Moser", shown)
+    End Sub
+
 End Class
