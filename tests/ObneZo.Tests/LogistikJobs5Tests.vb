@@ -323,4 +323,55 @@ Public Class LogistikJobs5Tests
         Assert.Equal("1", listed)
     End Sub
 
+    ''' <summary>The entries of list 1 (two on pile P-1) put through the main window's bbiHDSMove / bbiHDSDel on the HAB node, the
+    ''' selection window taken on as offered and every question of the program answered Yes.</summary>
+    Private Function HdsOnList1(ByVal pButton As String) As String
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5), (1, N'2', 1, 2, 8, 8)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim x = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.Name = "F_IZ_Ribb")
+                               If x Is Nothing Then Exit Sub
+                               t.Stop()
+                               LogistikJobsTests.Click(x, "bbiWeiter")
+                           End Sub
+        t.Start()
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "HAB")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, pButton)
+                    Return New List(Of String)
+                End Function)
+            Dim shown = Messages()
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+            Return shown
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+            t.Dispose()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub TimberEntries_Moved_IntoACopyOfTheirList_TheEmptiedPileDeleted()
+        Dim shown = HdsOnList1("bbiHDSMove")
+        Assert.Contains("SI-HE-29", shown)
+        Assert.Contains("SI-HE-32", shown)
+        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
+        Assert.Equal({"1|2|P-1", "2|2|P-1"}, Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
+        Assert.Equal({"2"}, Rows("SELECT ID_HAB_KOPF FROM POLTER"))
+    End Sub
+
+    <Fact>
+    Public Sub TimberEntries_OfTheSelectedList_Deleted()
+        Assert.Contains("SI-GL-02", HdsOnList1("bbiHDSDel"))
+        Assert.Empty(Rows("SELECT ID FROM HAB"))
+    End Sub
+
 End Class
