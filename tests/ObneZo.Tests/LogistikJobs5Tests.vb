@@ -374,4 +374,22 @@ Public Class LogistikJobs5Tests
         Assert.Empty(Rows("SELECT ID FROM HAB"))
     End Sub
 
+    <Fact>
+    Public Sub DeliveryConfirmations_ReleasedOnTheirNode()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'DC-001', 1, 40, 0, 1), (N'DC-002', 2, 30, 0, 1)")
+        Dim failures = InMainWindow(
+            Function(f)
+                ImportJobsTests.FocusNode(f, "ANLIEFERBESTAETIGUNG")
+                Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                gv.ClearSelection()
+                gv.SelectRow(Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 2))
+                LogistikJobsTests.Click(f, "bbiLogistikFreigaben")
+                Return New List(Of String)
+            End Function)
+        Dim shown = Messages()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+        Assert.Contains("IN-G1-04", shown)
+        Assert.Equal({"1|1|", "2|0|1"}, Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+    End Sub
+
 End Class
