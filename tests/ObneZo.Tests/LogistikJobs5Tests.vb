@@ -392,4 +392,48 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"1|1|", "2|0|1"}, Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub TransportOrder_ReleasedAndClosedInItsForm_OpenedFromItsNode()
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   LogistikJobsTests.Click(d, "bciFreigaben")
+                                   LogistikJobsTests.Click(d, "bciAbgeschlossen")
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "TRANS_AUF")
+                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "TRANS_AUF", 1, False)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM TRANSPORTAUFTRAG"))
+    End Sub
+
 End Class
