@@ -63,3 +63,7 @@ GO
 -- as the other logistics records' prints do.
 ALTER TABLE LIEFERSCHEIN ADD ID_ACL INT NULL
 GO
+-- An acceptance slip's detail's organisation unit: a slip made from a template copies its details with it
+-- (C_BririvoAnnahmeschein.Copy).
+ALTER TABLE ANNAHMESCHEIN_DETAIL ADD ID_ACL INT NULL
+GO

@@ -436,4 +436,47 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM TRANSPORTAUFTRAG"))
     End Sub
 
+    <Fact>
+    Public Sub AcceptanceSlip_NewFromTemplate_ANumberAnotherSlipHasAskedAgain()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'Vorlage Süd', 25, 1, 1), (N'AN-001', 10, 0, 1)")
+        ' The number asked for: first AN-001, which a slip has, then AN-002.
+        Dim given As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim b = Application.OpenForms.OfType(Of CalneRio.F_InputBox)().FirstOrDefault(Function(o) o.Visible)
+                               If b IsNot Nothing Then
+                                   given.Add(If(given.Count = 0, "AN-001", "AN-002"))
+                                   CType(LogistikJobsTests.M(b, "txtEdit"), Control).Text = given.Last
+                                   CType(LogistikJobsTests.M(b, "bOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                               End If
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "ANNAHMESCHEIN_VORLAGE")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiLogistikNeuAusVorlage")
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Form)().Where(Function(w) TypeOf w Is CalneRio.F_InputBox OrElse TypeOf w Is Global.ObneZo.F_BRIRIVO_Annahmeschein).ToList()
+                o.Dispose()
+            Next
+        End Try
+        Assert.Equal({"AN-001", "AN-002"}, given)
+        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
+    End Sub
+
 End Class
