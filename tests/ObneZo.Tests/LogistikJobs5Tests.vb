@@ -479,4 +479,68 @@ Public Class LogistikJobs5Tests
         Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
     End Sub
 
+    <Fact>
+    Public Sub NoticeMap_NewImageOnTheOverview_StoredAsTheNoticesMap()
+        Dim id As Integer = 1
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-7', 1, 1)",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (14.45 48.14)')",
+                       "INSERT INTO POLTER (NUMMER, ID_GEO_POSITION) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 12.5, 12.5)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, " & id & ")"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' In the notice opened from its node: the map of all its piles; there a new map made and the dialog closed.
+        Dim failure As Exception = Nothing
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim m = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_Map)().FirstOrDefault(Function(o) o.Visible)
+                                If m Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    LogistikJobsTests.Click(m, "bbiNewImage")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                m.Close()
+                            End Sub
+        Dim tb As New Timer With {.Interval = 200}
+        AddHandler tb.Tick, Sub()
+                                Dim b = Application.OpenForms.OfType(Of Global.ObneZo.F_BM)().FirstOrDefault(Function(o) o.Visible)
+                                If b Is Nothing Then Exit Sub
+                                tb.Stop()
+                                Try
+                                    tm.Start()
+                                    LogistikJobsTests.Click(b, "bbiMapAllErstellen")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                b.Close()
+                            End Sub
+        tb.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "BM")
+                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "BM", id, False)
+                    Dim until = Now.AddSeconds(30)
+                    While Now < until AndAlso (tb.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BM)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            tb.Dispose()
+            tm.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Form)().Where(Function(w) TypeOf w Is Global.ObneZo.F_BM_Map OrElse TypeOf w Is Global.ObneZo.F_BM).ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the notice; messages: " & Messages(), failure)
+        Assert.True(CType(DorlaVex.C_Data.Table("SELECT KARTE FROM BM_KOPF WHERE ID = " & id).Rows(0)(0), Byte()).Length > 0)
+    End Sub
+
 End Class
