@@ -393,33 +393,43 @@ Public Class LogistikJobs5Tests
     End Sub
 
     <Fact>
-    Public Sub TransportOrder_ReleasedAndClosedInItsForm_OpenedFromItsNode()
+    Public Sub TransportOrderAndDeliveryNote_ReleasedAndClosedInTheirForms_OpenedFromTheirNodes()
         For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
-                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)"}
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'LS-001', 1, 18, 0, 1, 1)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
+        ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF")
+        ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN")
+        For Each tb In {"TRANSPORTAUFTRAG", "LIEFERSCHEIN"}
+            Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
+        Next
+    End Sub
+
+    ''' <summary>Record 1 of pNode opened as the main window's Bearbeiten opens it; its release and close items clicked.</summary>
+    Private Sub ReleaseAndCloseInForm(Of T As Form)(ByVal pNode As String)
         Dim failure As Exception = Nothing
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().FirstOrDefault(Function(o) o.Visible)
-                               If d Is Nothing Then Exit Sub
-                               t.Stop()
-                               Try
-                                   LogistikJobsTests.Click(d, "bciFreigaben")
-                                   LogistikJobsTests.Click(d, "bciAbgeschlossen")
-                               Catch ex As Exception
-                                   failure = ex
-                               End Try
-                               d.Close()
-                           End Sub
-        t.Start()
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                If d Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    LogistikJobsTests.Click(d, "bciFreigaben")
+                                    LogistikJobsTests.Click(d, "bciAbgeschlossen")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                d.Close()
+                            End Sub
+        tm.Start()
         Try
             Dim failures = InMainWindow(
                 Function(f)
-                    ImportJobsTests.FocusNode(f, "TRANS_AUF")
-                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "TRANS_AUF", 1, False)
+                    ImportJobsTests.FocusNode(f, pNode)
+                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, pNode, 1, False)
                     Dim until = Now.AddSeconds(20)
-                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().Any(Function(o) o.Visible))
+                    While Now < until AndAlso (tm.Enabled OrElse Application.OpenForms.OfType(Of T)().Any(Function(o) o.Visible))
                         Application.DoEvents()
                         Threading.Thread.Sleep(50)
                     End While
@@ -427,13 +437,12 @@ Public Class LogistikJobs5Tests
                 End Function)
             Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
         Finally
-            t.Dispose()
-            For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_TA)().ToList()
+            tm.Dispose()
+            For Each o In Application.OpenForms.OfType(Of T)().ToList()
                 o.Dispose()
             Next
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM TRANSPORTAUFTRAG"))
     End Sub
 
     <Fact>
