@@ -323,4 +323,233 @@ Public Class LogistikJobs5Tests
         Assert.Equal("1", listed)
     End Sub
 
+    ''' <summary>The entries of list 1 (two on pile P-1) put through the main window's bbiHDSMove / bbiHDSDel on the HAB node, the
+    ''' selection window taken on as offered and every question of the program answered Yes.</summary>
+    Private Function HdsOnList1(ByVal pButton As String) As String
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5), (1, N'2', 1, 2, 8, 8)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim x = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.Name = "F_IZ_Ribb")
+                               If x Is Nothing Then Exit Sub
+                               t.Stop()
+                               LogistikJobsTests.Click(x, "bbiWeiter")
+                           End Sub
+        t.Start()
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "HAB")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, pButton)
+                    Return New List(Of String)
+                End Function)
+            Dim shown = Messages()
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+            Return shown
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+            t.Dispose()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub TimberEntries_Moved_IntoACopyOfTheirList_TheEmptiedPileDeleted()
+        Dim shown = HdsOnList1("bbiHDSMove")
+        Assert.Contains("SI-HE-29", shown)
+        Assert.Contains("SI-HE-32", shown)
+        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
+        Assert.Equal({"1|2|P-1", "2|2|P-1"}, Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
+        Assert.Equal({"2"}, Rows("SELECT ID_HAB_KOPF FROM POLTER"))
+    End Sub
+
+    <Fact>
+    Public Sub TimberEntries_OfTheSelectedList_Deleted()
+        Assert.Contains("SI-GL-02", HdsOnList1("bbiHDSDel"))
+        Assert.Empty(Rows("SELECT ID FROM HAB"))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryConfirmations_ReleasedOnTheirNode()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'DC-001', 1, 40, 0, 1), (N'DC-002', 2, 30, 0, 1)")
+        Dim failures = InMainWindow(
+            Function(f)
+                ImportJobsTests.FocusNode(f, "ANLIEFERBESTAETIGUNG")
+                Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                gv.ClearSelection()
+                gv.SelectRow(Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 2))
+                LogistikJobsTests.Click(f, "bbiLogistikFreigaben")
+                Return New List(Of String)
+            End Function)
+        Dim shown = Messages()
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
+        Assert.Contains("IN-G1-04", shown)
+        Assert.Equal({"1|1|", "2|0|1"}, Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub TransportOrderAndDeliveryNote_ReleasedAndClosedInTheirForms_OpenedFromTheirNodes()
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'TA-001', 1, 25, 0, 1, 1)",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG, ID_ADR_KUNDE) VALUES (N'LS-001', 1, 18, 0, 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF")
+        ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN")
+        For Each tb In {"TRANSPORTAUFTRAG", "LIEFERSCHEIN"}
+            Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
+        Next
+    End Sub
+
+    ''' <summary>Record 1 of pNode opened as the main window's Bearbeiten opens it; its release and close items clicked.</summary>
+    Private Sub ReleaseAndCloseInForm(Of T As Form)(ByVal pNode As String)
+        Dim failure As Exception = Nothing
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(o) o.Visible)
+                                If d Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    LogistikJobsTests.Click(d, "bciFreigaben")
+                                    LogistikJobsTests.Click(d, "bciAbgeschlossen")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                d.Close()
+                            End Sub
+        tm.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, pNode)
+                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, pNode, 1, False)
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (tm.Enabled OrElse Application.OpenForms.OfType(Of T)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            tm.Dispose()
+            For Each o In Application.OpenForms.OfType(Of T)().ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    <Fact>
+    Public Sub AcceptanceSlip_NewFromTemplate_ANumberAnotherSlipHasAskedAgain()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'Vorlage Süd', 25, 1, 1), (N'AN-001', 10, 0, 1)")
+        ' The number asked for: first AN-001, which a slip has, then AN-002.
+        Dim given As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim b = Application.OpenForms.OfType(Of CalneRio.F_InputBox)().FirstOrDefault(Function(o) o.Visible)
+                               If b IsNot Nothing Then
+                                   given.Add(If(given.Count = 0, "AN-001", "AN-002"))
+                                   CType(LogistikJobsTests.M(b, "txtEdit"), Control).Text = given.Last
+                                   CType(LogistikJobsTests.M(b, "bOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                               End If
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)().FirstOrDefault(Function(o) o.Visible)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "ANNAHMESCHEIN_VORLAGE")
+                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                    LogistikJobsTests.Click(f, "bbiLogistikNeuAusVorlage")
+                    Dim until = Now.AddSeconds(20)
+                    While Now < until AndAlso (t.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            t.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Form)().Where(Function(w) TypeOf w Is CalneRio.F_InputBox OrElse TypeOf w Is Global.ObneZo.F_BRIRIVO_Annahmeschein).ToList()
+                o.Dispose()
+            Next
+        End Try
+        Assert.Equal({"AN-001", "AN-002"}, given)
+        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub NoticeMap_NewImageOnTheOverview_StoredAsTheNoticesMap()
+        Dim id As Integer = 1
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')",
+                       "INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-7', 1, 1)",
+                       "INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (14.45 48.14)')",
+                       "INSERT INTO POLTER (NUMMER, ID_GEO_POSITION) VALUES (N'P-1', 1)",
+                       "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
+                       "INSERT INTO HAB (ID_HAB_KOPF, ID_POLTER, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 12.5, 12.5)",
+                       "INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, " & id & ")"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' In the notice opened from its node: the map of all its piles; there a new map made and the dialog closed.
+        Dim failure As Exception = Nothing
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim m = Application.OpenForms.OfType(Of Global.ObneZo.F_BM_Map)().FirstOrDefault(Function(o) o.Visible)
+                                If m Is Nothing Then Exit Sub
+                                tm.Stop()
+                                Try
+                                    LogistikJobsTests.Click(m, "bbiNewImage")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                m.Close()
+                            End Sub
+        Dim tb As New Timer With {.Interval = 200}
+        AddHandler tb.Tick, Sub()
+                                Dim b = Application.OpenForms.OfType(Of Global.ObneZo.F_BM)().FirstOrDefault(Function(o) o.Visible)
+                                If b Is Nothing Then Exit Sub
+                                tb.Stop()
+                                Try
+                                    tm.Start()
+                                    LogistikJobsTests.Click(b, "bbiMapAllErstellen")
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                                b.Close()
+                            End Sub
+        tb.Start()
+        Try
+            Dim failures = InMainWindow(
+                Function(f)
+                    ImportJobsTests.FocusNode(f, "BM")
+                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "BM", id, False)
+                    Dim until = Now.AddSeconds(30)
+                    While Now < until AndAlso (tb.Enabled OrElse Application.OpenForms.OfType(Of Global.ObneZo.F_BM)().Any(Function(o) o.Visible))
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Return New List(Of String)
+                End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Finally
+            tb.Dispose()
+            tm.Dispose()
+            For Each o In Application.OpenForms.OfType(Of Form)().Where(Function(w) TypeOf w Is Global.ObneZo.F_BM_Map OrElse TypeOf w Is Global.ObneZo.F_BM).ToList()
+                o.Dispose()
+            Next
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the notice; messages: " & Messages(), failure)
+        Assert.True(CType(DorlaVex.C_Data.Table("SELECT KARTE FROM BM_KOPF WHERE ID = " & id).Rows(0)(0), Byte()).Length > 0)
+    End Sub
+
 End Class
