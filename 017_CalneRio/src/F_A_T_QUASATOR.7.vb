@@ -115,13 +115,7 @@ Partial Public Class F_A_T_QUASATOR
 
         ' Map objects removed on the map while editing are deleted with their positions now.
         For Each tag As GeoTag In alDelMapObj
-            If IsNumeric(tag.ID_TABLE_GEO) Then
-                Dim dtGeoPos As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE ID = @ID", {C_Data.ParBindInt32("ID", tag.ID_TABLE_GEO)})
-                C_Data.ExecuteSQL("DELETE FROM T_QUASATOR_GEO WHERE ID = @ID", {C_Data.ParBindInt32("ID", tag.ID_TABLE_GEO)})
-                For Each drPos As DataRow In dtGeoPos.Rows
-                    C_Data.ExecuteSQL("DELETE FROM GEO_POSITION WHERE ID = @ID", {C_Data.ParBindInt32("ID", drPos(0))})
-                Next
-            End If
+            If IsNumeric(tag.ID_TABLE_GEO) Then DeleteGeo("ID", CInt(tag.ID_TABLE_GEO))
         Next
         alDelMapObj = New ArrayList
 
@@ -186,11 +180,7 @@ Partial Public Class F_A_T_QUASATOR
         If C_MssgBox.Meldung("SI-SD-01", ucMssgBoxTyp.YesNo, "", "") = MsgBoxResult.Yes Then
             C_Data.BeginTransaction()
             Try
-                Dim dtGeoPos As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE ID_T_QUASATOR = @ID", {C_Data.ParBindInt32("ID", intID)})
-                C_Data.ExecuteSQL("DELETE FROM T_QUASATOR_GEO WHERE ID_T_QUASATOR = @ID", {C_Data.ParBindInt32("ID", intID)})
-                For Each drPos As DataRow In dtGeoPos.Rows
-                    C_Data.ExecuteSQL("DELETE FROM GEO_POSITION WHERE ID = @ID", {C_Data.ParBindInt32("ID", drPos(0))})
-                Next
+                DeleteGeo("ID_T_QUASATOR", intID)
                 C_Data.Commit()
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.Critical, "", "")
@@ -198,6 +188,18 @@ Partial Public Class F_A_T_QUASATOR
             End Try
             RefreshGrid(intID)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the map objects of T_QUASATOR_GEO whose column pColumn (ID: one object, ID_T_QUASATOR: a site's) is pID,
+    ''' with their positions.
+    ''' </summary>
+    Private Sub DeleteGeo(ByVal pColumn As String, ByVal pID As Integer)
+        Dim dtGeoPos As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE " & pColumn & " = @ID", {C_Data.ParBindInt32("ID", pID)})
+        C_Data.ExecuteSQL("DELETE FROM T_QUASATOR_GEO WHERE " & pColumn & " = @ID", {C_Data.ParBindInt32("ID", pID)})
+        For Each drPos As DataRow In dtGeoPos.Rows
+            C_Data.ExecuteSQL("DELETE FROM GEO_POSITION WHERE ID = @ID", {C_Data.ParBindInt32("ID", drPos(0))})
+        Next
     End Sub
 
     ''' <summary>
