@@ -17,16 +17,6 @@ Public Class AddressPlanJobsTests
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
     End Sub
 
-    Private Shared Function M(o As Object, n As String) As Object
-        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-        Dim p = ty.GetProperty(n, fl)
-        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
-    End Function
-
-    Private Shared Sub Click(o As Object, n As String)
-        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub EmployeeOverview_TheNodeListsTheMonthsHours_AndItsReportPrintsThem()
         Dim today = Date.Today
@@ -54,11 +44,11 @@ Public Class AddressPlanJobsTests
         Try
             Dim failures = InMainWindow(Function(f)
                                             ImportJobsTests.FocusNode(f, "MITARBEIT_UBERSICHT")
-                                            Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                            Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
                                             For i = 0 To gv.DataRowCount - 1
                                                 listed.Add(gv.GetRowCellValue(i, "NAME").ToString & " " & CDec(gv.GetRowCellValue(i, "STUNDEN")).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
                                             Next
-                                            Dim items = CType(M(f, "pmDxReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item)
+                                            Dim items = CType(LogistikJobsTests.M(f, "pmDxReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item)
                                             preview.Start()
                                             items.First(Function(i) i.Name = "ARBEIT01").PerformClick()
                                             Return New List(Of String)
@@ -92,7 +82,7 @@ Public Class AddressPlanJobsTests
         DorlaVex.C_Data.ExecuteSQL("UPDATE ZEIT_ERFASSUNG SET DATUM_BUCHUNG = @D", {DorlaVex.C_Data.ParBindDate("D", Date.Today)})
         Dim listed As New List(Of String)
         Dim failures = InMainWindow(Function(f)
-                                        Dim gv = CType(M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                        Dim gv = CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
                                         For Each n In {"AUFTRAGE", "ZEITERFASSUNG", "LEIST_FOERDER", "STEH", "HOLZLAGER_GRUPPE1", "LAGER_GRUPPE1", "EUDR"}
                                             ImportJobsTests.FocusNode(f, n)
                                             listed.Add(n & " " & String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetRowCellValue(i, "ID").ToString)))
@@ -120,8 +110,8 @@ Public Class AddressPlanJobsTests
                                     If d Is Nothing Then Exit Sub
                                     answer.Stop()
                                     For Each n In {"P2", "P3"}
-                                        M(d, "uctNummer").Value = n
-                                        CType(M(d, "sbOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                                        LogistikJobsTests.M(d, "uctNummer").Value = n
+                                        CType(LogistikJobsTests.M(d, "sbOK"), DevExpress.XtraEditors.SimpleButton).PerformClick()
                                         shown.Add(Messages())
                                     Next
                                     If d.Visible Then d.Close() ' both refused: closed, not left waiting
@@ -152,9 +142,9 @@ Public Class AddressPlanJobsTests
         Dim failures = InMainWindow(Function(f)
                                         AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "TERMINPLAN", False),
                                             AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Terminplan)(Sub(w)
-                                                                                                   Click(w, "bbiBearbeiten")
+                                                                                                   LogistikJobsTests.Click(w, "bbiBearbeiten")
                                                                                                    taken = CBool(w.GetType().GetMethod("HandleTerminPlanAdd", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(w, {New Global.ObneZo.PlanItem(1, 1), Date.Today}))
-                                                                                                   Click(w, "bbiSpeichern")
+                                                                                                   LogistikJobsTests.Click(w, "bbiSpeichern")
                                                                                                    w.Close()
                                                                                                End Sub))
                                         Return New List(Of String)
@@ -178,8 +168,8 @@ Public Class AddressPlanJobsTests
                                         ImportJobsTests.ReadIn(f, file)
                                         Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_WFP)().Single()
                                         Try
-                                            CType(M(fi, "gvImpFile"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "ZIEL", New String("W"c, 51))
-                                            Click(fi, "bbiImport")
+                                            CType(LogistikJobsTests.M(fi, "gvImpFile"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "ZIEL", New String("W"c, 51))
+                                            LogistikJobsTests.Click(fi, "bbiImport")
                                             Application.DoEvents()
                                             shown = Messages()
                                         Finally
@@ -209,24 +199,24 @@ Public Class AddressPlanJobsTests
             DorlaVex.C_Data.ExecuteSQL(s)
         Next
         Dim open = Sub(w As Form, pGrid As String)
-                       CType(M(w, pGrid), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                       CType(LogistikJobsTests.M(w, pGrid), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
                        w.GetType().GetMethod("OpenRowClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(w, Nothing)
                        w.Close()
                    End Sub
         Dim failures = InMainWindow(Function(f)
                                         AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "LAGER_GRUPPE1", 2, False),
                                             AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager)(Sub(w)
-                                                                                         M(w, "beiBuchungen").EditValue = New Date(2026, 1, 1) ' the bookings since
+                                                                                         LogistikJobsTests.M(w, "beiBuchungen").EditValue = New Date(2026, 1, 1) ' the bookings since
                                                                                          open(w, "gvZugang")
                                                                                      End Sub),
                                             AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) open(w, "gvLager")),
                                             AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
-                                                                                                      CType(M(w, "gvLager"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-                                                                                                      Click(w, "bbiBearbeiten")
-                                                                                                      Dim menge = M(w, "ucnMenge1") ' typed in and left, as a user does
-                                                                                                      M(menge, "txtValue").Text = "6"
+                                                                                                      CType(LogistikJobsTests.M(w, "gvLager"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                                                                                                      LogistikJobsTests.Click(w, "bbiBearbeiten")
+                                                                                                      Dim menge = LogistikJobsTests.M(w, "ucnMenge1") ' typed in and left, as a user does
+                                                                                                      LogistikJobsTests.M(menge, "txtValue").Text = "6"
                                                                                                       menge.GetType().GetMethod("Valid", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(menge, {True})
-                                                                                                      Click(w, "bbiSpeichern")
+                                                                                                      LogistikJobsTests.Click(w, "bbiSpeichern")
                                                                                                       w.Close()
                                                                                                   End Sub))
                                         Return New List(Of String)

@@ -14,16 +14,6 @@ Public Class FbwJobs3Tests
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
     End Sub
 
-    Private Shared Function M(o As Object, n As String) As Object
-        Dim ty = o.GetType(), fl = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-        Dim p = ty.GetProperty(n, fl)
-        Return If(p IsNot Nothing, p.GetValue(o), ty.GetField(n, fl).GetValue(o))
-    End Function
-
-    Private Shared Sub Click(o As Object, n As String)
-        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
-    End Sub
-
     Private Shared Sub Sql(ParamArray s() As String)
         For Each x In s
             DorlaVex.C_Data.ExecuteSQL(x)
@@ -37,7 +27,7 @@ Public Class FbwJobs3Tests
         Dim box As New Timer With {.Interval = 150}, timer As New Timer With {.Interval = 150}
         AddHandler box.Tick, Sub()
                                  For Each b In Application.OpenForms.OfType(Of ObraBex.MsgBoxForm)().Where(Function(o) o.Visible).ToList()
-                                     boxes.Add(M(b, "LabelControl1").Text)
+                                     boxes.Add(LogistikJobsTests.M(b, "LabelControl1").Text)
                                      b.Close()
                                  Next
                              End Sub
@@ -82,7 +72,7 @@ Public Class FbwJobs3Tests
             "INSERT INTO HAB_EUDR_KOPF (ID_EUDR_KOPF, ID_HAB) VALUES (1, 2)")
         InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
                                    Sub(f)
-                                       Dim t = CType(M(M(f, "ucDataHab"), "gcData").DataSource, DataTable)
+                                       Dim t = CType(LogistikJobsTests.M(LogistikJobsTests.M(f, "ucDataHab"), "gcData").DataSource, DataTable)
                                        Assert.True(1 = t.Rows.Count, Messages())
                                        Assert.Equal(2, CInt(t.Rows(0)(0)))
                                    End Sub)
@@ -112,10 +102,10 @@ Public Class FbwJobs3Tests
             Dim k = Kinds(i - 1)
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
                                                       Sub(f)
-                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpPlan")
-                                                          Click(f, "bbiBearbeiten")
-                                                          M(CType(M(f, "xtpPlan"), Control).Controls(0), k(1)).Value = 10D + i
-                                                          Click(f, "bbiSpeichern")
+                                                          LogistikJobsTests.M(f, "xtcOBRINO").SelectedTabPage = LogistikJobsTests.M(f, "xtpPlan")
+                                                          LogistikJobsTests.Click(f, "bbiBearbeiten")
+                                                          LogistikJobsTests.M(CType(LogistikJobsTests.M(f, "xtpPlan"), Control).Controls(0), k(1)).Value = 10D + i
+                                                          LogistikJobsTests.Click(f, "bbiSpeichern")
                                                       End Sub)
             Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, MASSE_SOLL FROM " & k(2))
             Assert.True(1 = r.Rows.Count, k(2) & ": " & Messages())
@@ -130,11 +120,11 @@ Public Class FbwJobs3Tests
             Dim k = Kinds(i - 1)
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, k(0), i, False),
                                                       Sub(f)
-                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
-                                                          Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0)
-                                                          Click(f, "bbiBearbeiten")
-                                                          M(CType(M(v, "xtpPlan"), Control).Controls(0), k(3)).Value = 5D + i
-                                                          Click(f, "bbiSpeichern")
+                                                          LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainVollzug")
+                                                          Dim v = CType(LogistikJobsTests.M(f, "xtpMainVollzug"), Control).Controls(0)
+                                                          LogistikJobsTests.Click(f, "bbiBearbeiten")
+                                                          LogistikJobsTests.M(CType(LogistikJobsTests.M(v, "xtpPlan"), Control).Controls(0), k(3)).Value = 5D + i
+                                                          LogistikJobsTests.Click(f, "bbiSpeichern")
                                                       End Sub)
             Dim r = DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, AUFWAND_IST FROM " & k(4))
             Assert.True(1 = r.Rows.Count, k(4) & ": " & Messages())
@@ -147,14 +137,14 @@ Public Class FbwJobs3Tests
         FiveMeasures()
         InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                   Sub(f)
-                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
-                                                      Dim p = CType(M(CType(M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
-                                                      Click(f, "bbiNeuVollzug") ' SI-MP-01 answered Yes
+                                                      LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainVollzug")
+                                                      Dim p = CType(LogistikJobsTests.M(CType(LogistikJobsTests.M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
+                                                      LogistikJobsTests.Click(f, "bbiNeuVollzug") ' SI-MP-01 answered Yes
                                                       Assert.Contains("SI-MP-01", Messages())
-                                                      Assert.Equal(1, M(p, "Id_Plan"))
-                                                      Click(f, "bbiBearbeiten")
-                                                      M(p, "ucnSonstAufwandIst").Value = 7D
-                                                      Click(f, "bbiSpeichern")
+                                                      Assert.Equal(1, LogistikJobsTests.M(p, "Id_Plan"))
+                                                      LogistikJobsTests.Click(f, "bbiBearbeiten")
+                                                      LogistikJobsTests.M(p, "ucnSonstAufwandIst").Value = 7D
+                                                      LogistikJobsTests.Click(f, "bbiSpeichern")
                                                   End Sub)
         Dim r = DorlaVex.C_Data.Table("SELECT ID, ID_OBRINO_KOPF, ID_USERS, AUFWAND_IST FROM OBRINO_VOLLZUG_SONSTIGE")
         Assert.True(1 = r.Rows.Count, Messages())
@@ -173,22 +163,22 @@ Public Class FbwJobs3Tests
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of CalneRio.F_A_T_GEMARKUNG).FirstOrDefault(Function(o) o.Visible)
                                   If h Is Nothing Then Exit Sub
-                                  M(h, "gvGemarkung").FocusedRowHandle = 0
-                                  Click(h, "bbiAuswahl")
+                                  LogistikJobsTests.M(h, "gvGemarkung").FocusedRowHandle = 0
+                                  LogistikJobsTests.Click(h, "bbiAuswahl")
                               End Sub
         Try
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
-                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
-                                                          Dim v = CType(M(f, "xtpMainVollzug"), Control).Controls(0), a = M(v, "ucFlache")
-                                                          M(v, "xtcVollzug").SelectedTabPage = M(v, "xtpFlache")
-                                                          M(a, "xtcEinsatzflache").SelectedTabPage = M(a, "xtpFlacheGemarkung")
+                                                          LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainVollzug")
+                                                          Dim v = CType(LogistikJobsTests.M(f, "xtpMainVollzug"), Control).Controls(0), a = LogistikJobsTests.M(v, "ucFlache")
+                                                          LogistikJobsTests.M(v, "xtcVollzug").SelectedTabPage = LogistikJobsTests.M(v, "xtpFlache")
+                                                          LogistikJobsTests.M(a, "xtcEinsatzflache").SelectedTabPage = LogistikJobsTests.M(a, "xtpFlacheGemarkung")
                                                           pick.Start()
-                                                          Click(f, "bbiAddWOGem")
-                                                          Dim t = CType(M(a, "gcGemarkung").DataSource, DataTable)
+                                                          LogistikJobsTests.Click(f, "bbiAddWOGem")
+                                                          Dim t = CType(LogistikJobsTests.M(a, "gcGemarkung").DataSource, DataTable)
                                                           Assert.True(1 = t.Rows.Count, Messages())
                                                           Assert.Equal("Eichwald|Waldbauer", t.Rows(0)("GEMARKUNG") & "|" & t.Rows(0)("WALDBESITZER"))
-                                                          Click(f, "bbiAddWOGem")
+                                                          LogistikJobsTests.Click(f, "bbiAddWOGem")
                                                           Assert.Contains("FE-AD-12", Messages())
                                                       End Sub)
         Finally
@@ -212,10 +202,10 @@ Public Class FbwJobs3Tests
         Try
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
-                                                          M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainAuftrag")
+                                                          LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainAuftrag")
                                                           pick.Start()
-                                                          Click(f, "bbiAddAuftrag")
-                                                          Dim t = CType(M(CType(M(f, "xtpMainAuftrag"), Control).Controls(0), "gcAuftrag").DataSource, DataTable)
+                                                          LogistikJobsTests.Click(f, "bbiAddAuftrag")
+                                                          Dim t = CType(LogistikJobsTests.M(CType(LogistikJobsTests.M(f, "xtpMainAuftrag"), Control).Controls(0), "gcAuftrag").DataSource, DataTable)
                                                           Assert.True(1 = t.Rows.Count, Messages())
                                                           Assert.Equal("A-1", t.Rows(0)("NUMMER"))
                                                       End Sub)
@@ -230,14 +220,14 @@ Public Class FbwJobs3Tests
         Sql("INSERT INTO OBRINO_AA_KOPF (ID_OBRINO_KOPF, NAME) VALUES (5, N'AA-1')")
         InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                   Sub(f)
-                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainArbeitsauftrag")
-                                                      Dim a = CType(M(f, "xtpMainArbeitsauftrag"), Control).Controls(0)
-                                                      Click(f, "bbiNeu")
-                                                      M(a, "uctAuftragName").Value = "AA-1"
-                                                      Click(f, "bbiSpeichern")
+                                                      LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainArbeitsauftrag")
+                                                      Dim a = CType(LogistikJobsTests.M(f, "xtpMainArbeitsauftrag"), Control).Controls(0)
+                                                      LogistikJobsTests.Click(f, "bbiNeu")
+                                                      LogistikJobsTests.M(a, "uctAuftragName").Value = "AA-1"
+                                                      LogistikJobsTests.Click(f, "bbiSpeichern")
                                                       Assert.Contains("FE-MP-01", Messages())
-                                                      M(a, "uctAuftragName").Value = "AA-2"
-                                                      Click(f, "bbiSpeichern")
+                                                      LogistikJobsTests.M(a, "uctAuftragName").Value = "AA-2"
+                                                      LogistikJobsTests.Click(f, "bbiSpeichern")
                                                       Assert.Contains("FE-MP-08", Messages()) ' saved; no print template for the order in a fresh installation
                                                   End Sub)
         Assert.Equal({"5|AA-1", "5|AA-2"}, DorlaVex.C_Data.Table("SELECT ID_OBRINO_KOPF, NAME FROM OBRINO_AA_KOPF ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
@@ -254,7 +244,7 @@ Public Class FbwJobs3Tests
                                   Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
                                   If d Is Nothing Then Exit Sub
                                   pick.Stop()
-                                  Dim o = M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
                                   GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
                                   GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
                                   d.DialogResult = DialogResult.OK
@@ -262,10 +252,10 @@ Public Class FbwJobs3Tests
         Try
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
-                                                          M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpDokumente")
+                                                          LogistikJobsTests.M(f, "xtcOBRINO").SelectedTabPage = LogistikJobsTests.M(f, "xtpDokumente")
                                                           pick.Start()
-                                                          Click(f, "bbiDocNeu")
-                                                          Dim t = CType(M(M(f, "ucDokumente"), "gcDoc").DataSource, DataTable)
+                                                          LogistikJobsTests.Click(f, "bbiDocNeu")
+                                                          Dim t = CType(LogistikJobsTests.M(LogistikJobsTests.M(f, "ucDokumente"), "gcDoc").DataSource, DataTable)
                                                           Assert.True(1 = t.Rows.Count, Messages())
                                                           Assert.Equal("Zaunplan.txt", t.Rows(0)("DOKUMENT"))
                                                       End Sub)
@@ -281,12 +271,12 @@ Public Class FbwJobs3Tests
             "INSERT INTO HAB (ID_HAB_KOPF, ID_OBRINO_KOPF, STK, KUBATUR) VALUES (1, 1, 10, 12.5), (1, 1, 6, 7.5), (1, 2, 3, 3.0), (1, NULL, 1, 1.0)")
         InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_HOLZEINSCHLAG", 1, False),
                                                   Sub(f)
-                                                      M(f, "xtcMain").SelectedTabPage = M(f, "xtpMainVollzug")
-                                                      Dim p = CType(M(CType(M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
-                                                      Dim t = CType(M(M(p, "ucGridHolzlisten"), "gcHolzlisten").DataSource, DataTable)
+                                                      LogistikJobsTests.M(f, "xtcMain").SelectedTabPage = LogistikJobsTests.M(f, "xtpMainVollzug")
+                                                      Dim p = CType(LogistikJobsTests.M(CType(LogistikJobsTests.M(f, "xtpMainVollzug"), Control).Controls(0), "xtpPlan"), Control).Controls(0)
+                                                      Dim t = CType(LogistikJobsTests.M(LogistikJobsTests.M(p, "ucGridHolzlisten"), "gcHolzlisten").DataSource, DataTable)
                                                       Assert.True(1 = t.Rows.Count, Messages())
                                                       Assert.Equal("Hieb Nord|16|20", t.Rows(0)("LISTE") & "|" & t.Rows(0)("STK") & "|" & CDec(t.Rows(0)("KUBATUR")).ToString("0"))
-                                                      Assert.Equal(20D, M(M(p, "ucGridHolzlisten"), "Kubatur"))
+                                                      Assert.Equal(20D, LogistikJobsTests.M(LogistikJobsTests.M(p, "ucGridHolzlisten"), "Kubatur"))
                                                   End Sub)
     End Sub
 
@@ -295,13 +285,13 @@ Public Class FbwJobs3Tests
         FiveMeasures()
         InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                   Sub(f)
-                                                      M(f, "xtcOBRINO").SelectedTabPage = M(f, "xtpKopf")
-                                                      Click(f, "tgsFreigabe")
-                                                      Click(f, "tgsGesppert")
-                                                      Assert.True(CType(M(f, "tgsFreigabe"), DevExpress.XtraBars.BarCheckItem).Checked, Messages())
-                                                      Click(f, "bbiBearbeiten") ' locked: edit and release are off
-                                                      Assert.False(CType(M(f, "bbiSpeichern"), DevExpress.XtraBars.BarItem).Enabled)
-                                                      Assert.False(CType(M(f, "tgsFreigabe"), DevExpress.XtraBars.BarItem).Enabled)
+                                                      LogistikJobsTests.M(f, "xtcOBRINO").SelectedTabPage = LogistikJobsTests.M(f, "xtpKopf")
+                                                      LogistikJobsTests.Click(f, "tgsFreigabe")
+                                                      LogistikJobsTests.Click(f, "tgsGesppert")
+                                                      Assert.True(CType(LogistikJobsTests.M(f, "tgsFreigabe"), DevExpress.XtraBars.BarCheckItem).Checked, Messages())
+                                                      LogistikJobsTests.Click(f, "bbiBearbeiten") ' locked: edit and release are off
+                                                      Assert.False(CType(LogistikJobsTests.M(f, "bbiSpeichern"), DevExpress.XtraBars.BarItem).Enabled)
+                                                      Assert.False(CType(LogistikJobsTests.M(f, "tgsFreigabe"), DevExpress.XtraBars.BarItem).Enabled)
                                                   End Sub)
         Dim r = DorlaVex.C_Data.Table("SELECT ID_USERS_FREIGABE, ID_USERS_GESPERRT, CASE WHEN DATUM_FREIGABE IS NULL OR DATUM_GESPERRT IS NULL THEN 0 ELSE 1 END FROM OBRINO_KOPF WHERE ID = 5").Rows(0)
         Assert.Equal("1|1|1", r(0) & "|" & r(1) & "|" & r(2))

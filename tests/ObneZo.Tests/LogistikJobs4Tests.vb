@@ -12,7 +12,7 @@ Public Class LogistikJobs4Tests
         MyBase.New("logistik-jobs4-")
     End Sub
 
-    Private Shared Function Rows(ByVal pSql As String) As String()
+    Friend Shared Function Rows(ByVal pSql As String) As String()
         Return DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray()
     End Function
 

@@ -18,10 +18,6 @@ Public Class LogistikJobs5Tests
         MyBase.New("logistik-jobs5-")
     End Sub
 
-    Private Shared Function Rows(ByVal pSql As String) As String()
-        Return DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(o) If(TypeOf o Is Decimal, CDec(o).ToString("0"), o.ToString)))).ToArray()
-    End Function
-
     <Fact>
     Public Sub Copy_OnTheTransportOrderDeliveryNoteAndConfirmationNodes_MakesANumberedCopyOfTheSelected()
         For Each q In {"INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'TRANSPORT', N'TA-XXX', 0, 1), (N'LIEFERSCHEIN', N'LS-XXX', 0, 1), (N'ANLIEFERBESTAETIGUNG', N'DC-XXX', 0, 1)",
@@ -55,10 +51,10 @@ Public Class LogistikJobs5Tests
         Finally
             tm.Dispose()
         End Try
-        Assert.Equal({"TA-001|25", "TA-002|25"}, Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
-        Assert.Equal({"LS-001|18", "LS-002|18"}, Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
-        Assert.Equal({"1|18", "2|18"}, Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
-        Assert.Equal({"DC-001|40", "DC-002|40"}, Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+        Assert.Equal({"TA-001|25", "TA-002|25"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"LS-001|18", "LS-002|18"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
+        Assert.Equal({"1|18", "2|18"}, LogistikJobs4Tests.Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
+        Assert.Equal({"DC-001|40", "DC-002|40"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -113,7 +109,7 @@ Public Class LogistikJobs5Tests
             tk.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the serial change; messages: " & Messages(), failure)
-        Assert.Equal({"K-1|1", "K-2|1"}, Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
+        Assert.Equal({"K-1|1", "K-2|1"}, LogistikJobs4Tests.Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -163,7 +159,7 @@ Public Class LogistikJobs5Tests
             t.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the copy; messages: " & Messages(), failure)
-        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
+        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, LogistikJobs4Tests.Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
     End Sub
 
     <Fact>
@@ -248,7 +244,7 @@ Public Class LogistikJobs5Tests
             Next
         End Try
         Assert.True(opened)
-        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -305,7 +301,7 @@ Public Class LogistikJobs5Tests
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
         Assert.Contains("FE-VE-01", shown)
-        Assert.Equal({"W-1|1|1", "W-2|1|1"}, Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
+        Assert.Equal({"W-1|1|1", "W-2|1|1"}, LogistikJobs4Tests.Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -363,15 +359,15 @@ Public Class LogistikJobs5Tests
         Dim shown = HdsOnList1("bbiHDSMove")
         Assert.Contains("SI-HE-29", shown)
         Assert.Contains("SI-HE-32", shown)
-        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
-        Assert.Equal({"1|2|P-1", "2|2|P-1"}, Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
-        Assert.Equal({"2"}, Rows("SELECT ID_HAB_KOPF FROM POLTER"))
+        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, LogistikJobs4Tests.Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
+        Assert.Equal({"1|2|P-1", "2|2|P-1"}, LogistikJobs4Tests.Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
+        Assert.Equal({"2"}, LogistikJobs4Tests.Rows("SELECT ID_HAB_KOPF FROM POLTER"))
     End Sub
 
     <Fact>
     Public Sub TimberEntries_OfTheSelectedList_Deleted()
         Assert.Contains("SI-GL-02", HdsOnList1("bbiHDSDel"))
-        Assert.Empty(Rows("SELECT ID FROM HAB"))
+        Assert.Empty(LogistikJobs4Tests.Rows("SELECT ID FROM HAB"))
     End Sub
 
     <Fact>
@@ -389,7 +385,7 @@ Public Class LogistikJobs5Tests
         Dim shown = Messages()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
         Assert.Contains("IN-G1-04", shown)
-        Assert.Equal({"1|1|", "2|0|1"}, Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+        Assert.Equal({"1|1|", "2|0|1"}, LogistikJobs4Tests.Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -402,7 +398,7 @@ Public Class LogistikJobs5Tests
         ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF")
         ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN")
         For Each tb In {"TRANSPORTAUFTRAG", "LIEFERSCHEIN"}
-            Assert.Equal({"0|1|0|1"}, Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
+            Assert.Equal({"0|1|0|1"}, LogistikJobs4Tests.Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
         Next
     End Sub
 
@@ -485,7 +481,7 @@ Public Class LogistikJobs5Tests
             Next
         End Try
         Assert.Equal({"AN-001", "AN-002"}, given)
-        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
+        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
     End Sub
 
     <Fact>

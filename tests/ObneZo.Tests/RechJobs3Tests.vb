@@ -14,14 +14,6 @@ Public Class RechJobs3Tests
         MyBase.New("rech-jobs3-")
     End Sub
 
-    Private Shared Function M(o As Object, n As String) As Object
-        Return o.GetType().GetProperty(n, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
-    End Function
-
-    Private Shared Sub Click(o As Object, n As String)
-        CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
-    End Sub
-
     ''' <summary>Completed offer A-1 (one goods line, a customer) opened with the node's Bearbeiten (F_Angebot), its
     ''' print item clicked; the offer's template (ANGB_*.repx) in the test folder, a layout in code form.</summary>
     Private Sub AngebotDruck()
@@ -48,7 +40,7 @@ Public Class RechJobs3Tests
             AddHandler t.Tick, Sub()
                                    t.Stop()
                                    Try
-                                       Click(f, "bbiAusdruck")
+                                       LogistikJobsTests.Click(f, "bbiAusdruck")
                                    Catch ex As Exception
                                        failure = ex
                                    End Try
@@ -111,9 +103,9 @@ Public Class RechJobs3Tests
                                                       If d Is Nothing Then Exit Sub
                                                       z.Stop()
                                                       Try
-                                                          Dim tl = CType(M(d, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                                                          Dim tl = CType(LogistikJobsTests.M(d, "tlIZ"), DevExpress.XtraTreeList.TreeList)
                                                           tl.FocusedNode = tl.Nodes(0).Nodes(0)
-                                                          Click(d, "bbiEinfugenAlles")
+                                                          LogistikJobsTests.Click(d, "bbiEinfugenAlles")
                                                       Catch ex As Exception
                                                           failure = ex
                                                       End Try
@@ -121,7 +113,7 @@ Public Class RechJobs3Tests
                                                   End Sub
                                Try
                                    z.Start()
-                                   Click(f, "bbiHIZ")
+                                   LogistikJobsTests.Click(f, "bbiHIZ")
                                Catch ex As Exception
                                    failure = ex
                                Finally
@@ -149,14 +141,14 @@ Public Class RechJobs3Tests
         Global.ObneZo.c_mdiRun.RunF_RJ(False)
         Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_RechJournal)().Single()
         Try
-            Dim tl = CType(M(f, "tlRechJournal"), DevExpress.XtraTreeList.TreeList)
+            Dim tl = CType(LogistikJobsTests.M(f, "tlRechJournal"), DevExpress.XtraTreeList.TreeList)
             tl.FocusedNode = tl.Nodes(0).Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().First(Function(n) n.Tag.ToString = pKatAdr.ToString).Nodes(0)
-            Dim gv = CType(M(f, "gvJournal"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim gv = CType(LogistikJobsTests.M(f, "gvJournal"), DevExpress.XtraGrid.Views.Grid.GridView)
             For j = 0 To gv.RowCount - 1
                 gv.GetDataRow(j)("AUSWAHL") = True
             Next
-            CType(M(f, "bsiSepaXSD"), DevExpress.XtraBars.BarSubItem).ItemLinks.First(Function(l) l.Name = pXsd).PerformClick()
-            Click(f, "bbiSEPA")
+            CType(LogistikJobsTests.M(f, "bsiSepaXSD"), DevExpress.XtraBars.BarSubItem).ItemLinks.First(Function(l) l.Name = pXsd).PerformClick()
+            LogistikJobsTests.Click(f, "bbiSEPA")
         Finally
             f.Close()
         End Try
@@ -202,18 +194,18 @@ Public Class RechJobs3Tests
             Function(f)
                 ' The main window's Neu on the receipts' node: the receipt typed, saved, closed; the list refreshed.
                 ImportJobsTests.FocusNode(f, "BELEGE")
-                Click(f, "bbiNeu")
+                LogistikJobsTests.Click(f, "bbiNeu")
                 Application.DoEvents()
                 Dim b = Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().Single()
                 Try
-                    M(b, "uctNummer").Value = "B-7"
-                    M(b, "ucnRechnungsBetrag").Value = "80"
-                    M(b, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
-                    Click(b, "bbiSpeichern")
+                    LogistikJobsTests.M(b, "uctNummer").Value = "B-7"
+                    LogistikJobsTests.M(b, "ucnRechnungsBetrag").Value = "80"
+                    LogistikJobsTests.M(b, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                    LogistikJobsTests.Click(b, "bbiSpeichern")
                 Finally
                     b.Dispose()
                 End Try
-                Click(f, "bbiAktualisieren")
+                LogistikJobsTests.Click(f, "bbiAktualisieren")
                 Application.DoEvents()
                 listed = ImportJobsTests.Listed(f, "NUMMER")
                 Return New List(Of String)

@@ -13,10 +13,6 @@ Public Class ReportJobsTests
         MyBase.New("obnezo-reports-")
     End Sub
 
-    Private Shared Function Field(Of T)(o As Object, n As String) As T
-        Return HabJobsTests.Field(Of T)(o, n)
-    End Function
-
     <Fact>
     Public Sub CustomReportAddOn_ItsRibbonItemOnTheCustomersNode_PrintsTheSelectedAddressesFields()
         For Each q In {"INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1), (N'MAIER', N'Maier', N'Graz', 1)",
@@ -49,10 +45,10 @@ Public Class ReportJobsTests
         Try
             failures = InMainWindow(Function(f)
                                         ImportJobsTests.FocusNode(f, "ADR_KU")
-                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        Dim gv = HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
                                         gv.FocusedRowHandle = 0
                                         gv.SelectAll()
-                                        Dim group = Field(Of DevExpress.XtraBars.Ribbon.RibbonControl)(f, "rcMain").Pages(0).Groups.Cast(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup).Single(Function(g) g.Name.StartsWith("rpgCustGroup"))
+                                        Dim group = HabJobsTests.Field(Of DevExpress.XtraBars.Ribbon.RibbonControl)(f, "rcMain").Pages(0).Groups.Cast(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup).Single(Function(g) g.Name.StartsWith("rpgCustGroup"))
                                         Dim btn = group.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single().Item
                                         item = group.Text & "/" & btn.Caption
                                         preview.Start()

@@ -13,10 +13,6 @@ Public Class SettingsJobs4Tests
         MyBase.New("obnezo-settings4-")
     End Sub
 
-    Private Shared Function Field(Of T)(o As Object, n As String) As T
-        Return HabJobsTests.Field(Of T)(o, n)
-    End Function
-
     ''' <summary>From the settings node pNode: the first capture type's fields pTags chosen in order and kept as the
     ''' default model pName; Übernehmen before a model is chosen is refused. Returns the messages of that refusal.</summary>
     Private Function SaveFieldModel(ByVal pNode As String, ByVal pTags As String(), ByVal pName As String) As String
@@ -27,42 +23,42 @@ Public Class SettingsJobs4Tests
                 If TypeOf d Is Global.ObneZo.F_A_HAB_CursorsteuerungN OrElse TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
                     If stage = "done" Then d.Close() : Exit Sub
                     If stage <> "list" Then Exit Sub
-                    Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, If(TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder, "gvFolge", "gvCursor")).FocusedRowHandle = 0
+                    HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, If(TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder, "gvFolge", "gvCursor")).FocusedRowHandle = 0
                     stage = "fields"
                     If TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then
-                        d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbBearbeiten").PerformClick()))
+                        d.BeginInvoke(New Action(Sub() HabJobsTests.Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbBearbeiten").PerformClick()))
                     Else
-                        d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()))
+                        d.BeginInvoke(New Action(Sub() HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiBearbeiten").PerformClick()))
                     End If
                 ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "fields" Then
-                    Dim all = Field(Of DevExpress.XtraNavBar.NavBarControl)(d, "nbcFields_Alle")
+                    Dim all = HabJobsTests.Field(Of DevExpress.XtraNavBar.NavBarControl)(d, "nbcFields_Alle")
                     For Each tag In pTags
                         all.SelectedLink = all.Groups(0).ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink).First(Function(l) CStr(l.Item.Tag) = tag)
-                        Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbAppendSelected").PerformClick()
+                        HabJobsTests.Field(Of DevExpress.XtraEditors.SimpleButton)(d, "sbAppendSelected").PerformClick()
                     Next
                     Messages()
-                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' no model chosen yet: refused
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick() ' no model chosen yet: refused
                     refused = Messages()
                     stage = "model"
-                    d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiModelle").PerformClick()))
+                    d.BeginInvoke(New Action(Sub() HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiModelle").PerformClick()))
                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
                     stage = "name"
-                    d.BeginInvoke(New Action(Sub() Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick()))
+                    d.BeginInvoke(New Action(Sub() HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichernUnter").PerformClick()))
                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
-                    Field(Of Control)(d, "txtEdit").Text = pName
+                    HabJobsTests.Field(Of Control)(d, "txtEdit").Text = pName
                     stage = "named"
-                    Field(Of Button)(d, "bOK").PerformClick()
+                    HabJobsTests.Field(Of Button)(d, "bOK").PerformClick()
                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
                     ' The new model's default box ticked, as the user clicks it.
-                    Dim tl = Field(Of DevExpress.XtraTreeList.TreeList)(d, "tlModel")
+                    Dim tl = HabJobsTests.Field(Of DevExpress.XtraTreeList.TreeList)(d, "tlModel")
                     tl.FocusedNode = tl.Nodes(tl.Nodes.Count - 1)
-                    tl.FocusedColumn = Field(Of DevExpress.XtraTreeList.Columns.TreeListColumn)(d, "tlcChkStandard")
+                    tl.FocusedColumn = HabJobsTests.Field(Of DevExpress.XtraTreeList.Columns.TreeListColumn)(d, "tlcChkStandard")
                     tl.ToggleCheckCell(tl.FocusedNode, tl.FocusedColumn)
                     stage = "chosen"
-                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiClose").PerformClick()
                 ElseIf TypeOf d Is Global.ObneZo.F_A_Cursor AndAlso stage = "chosen" Then
                     stage = "done"
-                    Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
                 End If
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("at " & pNode & ", stage " & stage & "; messages: " & Messages(), failure)
@@ -84,27 +80,27 @@ Public Class SettingsJobs4Tests
         Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
             Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
             Sub(f)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
-                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
-                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = HabJobsTests.Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = HabJobsTests.Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
                 Dim hab = xtc.SelectedTabPage.Controls(0)
-                Dim hds = Field(Of Control)(hab, "ucHDS")
-                Dim focused = Function() String.Join(",", {"uchErfassungsart", "ucnLaenge", "ucnDm"}.Where(Function(n) Field(Of Control)(hds, n).ContainsFocus))
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                Dim hds = HabJobsTests.Field(Of Control)(hab, "ucHDS")
+                Dim focused = Function() String.Join(",", {"uchErfassungsart", "ucnLaenge", "ucnDm"}.Where(Function(n) HabJobsTests.Field(Of Control)(hds, n).ContainsFocus))
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
                 first = focused()
-                HabJobsTests.Type(Field(Of Object)(hds, "uctLosKopf"), "L1")
-                HabJobsTests.Type(Field(Of Object)(hds, "uctPolter"), "P1")
-                Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
-                Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
-                Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
-                HabJobsTests.Type(Field(Of Object)(hds, "ucnLaenge"), "20")
-                Dim te = Field(Of Control)(Field(Of Control)(hds, "ucnLaenge"), "teValue")
+                HabJobsTests.Type(HabJobsTests.Field(Of Object)(hds, "uctLosKopf"), "L1")
+                HabJobsTests.Type(HabJobsTests.Field(Of Object)(hds, "uctPolter"), "P1")
+                HabJobsTests.Field(Of Object)(hds, "uchHolzsorte").ValueFillByID("1")
+                HabJobsTests.Field(Of Object)(hds, "uchHolzart").ValueFillByID("1")
+                HabJobsTests.Field(Of Object)(hds, "uchGkl").ValueFillByID("1")
+                HabJobsTests.Type(HabJobsTests.Field(Of Object)(hds, "ucnLaenge"), "20")
+                Dim te = HabJobsTests.Field(Of Control)(HabJobsTests.Field(Of Control)(hds, "ucnLaenge"), "teValue")
                 GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(te, {New KeyEventArgs(Keys.Enter)})
                 onEnter = focused()
-                HabJobsTests.Type(Field(Of Object)(hds, "ucnDm"), "35")
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
-                kept = Field(Of Object)(hds, "ucnLaenge").Value & "|" & Field(Of Object)(hds, "ucnDm").Value
+                HabJobsTests.Type(HabJobsTests.Field(Of Object)(hds, "ucnDm"), "35")
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                kept = HabJobsTests.Field(Of Object)(hds, "ucnLaenge").Value & "|" & HabJobsTests.Field(Of Object)(hds, "ucnDm").Value
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
         Assert.Equal("ucnLaenge", first)
@@ -123,16 +119,16 @@ Public Class SettingsJobs4Tests
             Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
             Sub(f)
                 For Each name In {"Nordhang", "Südhang"}
-                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
-                    Field(Of Object)(f, "uctWO1").Value = "12"
-                    Field(Of Object)(f, "uctOrtsname").Value = name
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
+                    HabJobsTests.Field(Of Object)(f, "uctWO1").Value = "12"
+                    HabJobsTests.Field(Of Object)(f, "uctOrtsname").Value = name
                     Messages()
-                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
                 Next
                 refused = Messages()
-                stillEditing = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").Enabled
-                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
-                listed = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").DataRowCount
+                stillEditing = HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").Enabled
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+                listed = HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").DataRowCount
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the forest sites; messages: " & Messages(), failure)
         Assert.Contains("FE-SD-01", refused)
@@ -155,16 +151,16 @@ Public Class SettingsJobs4Tests
         Dim failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
             Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
             Sub(f)
-                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator")
-                Dim click = Sub(n As String) Field(Of DevExpress.XtraBars.BarItem)(f, n).PerformClick()
+                Dim gv = HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator")
+                Dim click = Sub(n As String) HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, n).PerformClick()
                 gv.FocusedRowHandle = 0
                 click("bbiFlaecheDel")
                 areas = CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM T_QUASATOR_GEO").Rows(0)(0)) + CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM GEO_POSITION").Rows(0)(0))
                 click("bbiBearbeiten")
-                Field(Of Object)(f, "uctOrtsname").Value = "Jungholz"
+                HabJobsTests.Field(Of Object)(f, "uctOrtsname").Value = "Jungholz"
                 click("bbiSpeichern")
                 click("bbiCopy")
-                Field(Of Object)(f, "uctWO1").Value = "8"
+                HabJobsTests.Field(Of Object)(f, "uctWO1").Value = "8"
                 click("bbiSpeichern")
                 gv.FocusedRowHandle = 0
                 click("bbiLoschen")
@@ -185,20 +181,20 @@ Public Class SettingsJobs4Tests
         Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_Holz)(
             Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "HAB", 0),
             Sub(f)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
-                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
-                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiSpeichern").PerformClick()
+                Dim xtc = HabJobsTests.Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = HabJobsTests.Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
                 Dim hab = xtc.SelectedTabPage.Controls(0)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
-                Dim picker = Field(Of ObraBex.WfpHelpEdit)(Field(Of Control)(hab, "ucHDS"), "uchQuasator")
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiNeu").PerformClick()
+                Dim picker = HabJobsTests.Field(Of ObraBex.WfpHelpEdit)(HabJobsTests.Field(Of Control)(hab, "ucHDS"), "uchQuasator")
                 Dim t As New Timer With {.Interval = 200}
                 AddHandler t.Tick, Sub()
                                        Dim w = Application.OpenForms.OfType(Of CalneRio.F_A_T_QUASATOR)().FirstOrDefault(Function(x) x.Visible)
                                        If w Is Nothing Then Exit Sub
                                        t.Stop()
                                        Try
-                                           Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(w, "gvQuasator").FocusedRowHandle = 0
-                                           Field(Of DevExpress.XtraBars.BarItem)(w, "bbiAuswahl").PerformClick()
+                                           HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(w, "gvQuasator").FocusedRowHandle = 0
+                                           HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(w, "bbiAuswahl").PerformClick()
                                        Catch ex As Exception
                                            pickFailure = ex.ToString
                                        End Try
@@ -208,7 +204,7 @@ Public Class SettingsJobs4Tests
                 GetType(ObraBex.WfpHelpEdit).GetMethod("PressCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picker, Nothing)
                 t.Dispose()
                 picked = picker.ValueID & " " & picker.Value
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiAbbrechen").PerformClick()
+                HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiAbbrechen").PerformClick()
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the timber list; messages: " & Messages(), failure)
         Assert.Equal("", pickFailure)
@@ -236,12 +232,12 @@ Public Class SettingsJobs4Tests
                                Dim d = Application.OpenForms.OfType(Of CalneRio.F_GMapAddGeo)().FirstOrDefault()
                                If d Is Nothing OrElse d Is seen OrElse Not d.Visible Then Exit Sub
                                seen = d
-                               Dim map As Control = Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
+                               Dim map As Control = HabJobsTests.Field(Of ZenroRa.ucGMap)(d, "ucMap").Map
                                d.BeginInvoke(New Action(Sub()
                                                             For i = 1 To clicks
                                                                 GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2 + If(i > 1, 40, 0), map.Height \ 2 + If(i > 2, 40, 0), 0)})
                                                             Next
-                                                            Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
+                                                            HabJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiSpeichern").PerformClick()
                                                         End Sub))
                            End Sub
         t.Start()
@@ -251,16 +247,16 @@ Public Class SettingsJobs4Tests
             failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
                 Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
                 Sub(f)
-                    Field(Of DevExpress.XtraBars.BarCheckItem)(f, "tgsShowMap").Checked = True ' kept for the user when the form closes
-                    Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").FocusedRowHandle = 0
-                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddText").PerformClick()
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarCheckItem)(f, "tgsShowMap").Checked = True ' kept for the user when the form closes
+                    HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvQuasator").FocusedRowHandle = 0
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddText").PerformClick()
                     clicks = 3
-                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddPolygon").PerformClick()
+                    HabJobsTests.Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAddPolygon").PerformClick()
                 End Sub)
             If failure Is Nothing Then failure = HabJobsTests.InMain(Of CalneRio.F_A_T_QUASATOR)(
                 Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, "T_QUASATOR", False),
                 Sub(f)
-                    Dim o = Field(Of GMap.NET.WindowsForms.GMapOverlay)(f, "gOverlay")
+                    Dim o = HabJobsTests.Field(Of GMap.NET.WindowsForms.GMapOverlay)(f, "gOverlay")
                     shown = String.Join("|", o.Markers.Select(Function(m) m.GetType().Name & " " & m.ToolTipText)) & "|" & o.Polygons.Count & " area of " & o.Polygons.Single().Points.Count & " points"
                 End Sub)
         Finally
