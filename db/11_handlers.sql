@@ -1,4 +1,4 @@
--- Issue 19: what F_Rech_AutomAbrech's fixed-price deduction (bbiFixpreis) reads and writes: the invoice's column layout
+-- What F_Rech_AutomAbrech's fixed-price deduction (bbiFixpreis) reads and writes: the invoice's column layout
 -- (RECH_KOPF.CONFIG_HOLZ), the invoice lines that C_Rech.SaveCol writes (RECH_HOLZ: the twelve text columns, unit
 -- price, tax), and the columns that C_Rech.GenHolzDt's price query joins; the list's report template (InitReportsList).
 ALTER TABLE T_KAT_ADRESS ADD TEMPLATE_PATH_STANDART NVARCHAR(500) NULL

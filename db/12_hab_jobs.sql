@@ -1,4 +1,4 @@
--- Timber lists' jobs (issue 22): what F_Holz and its tabs read when a list is made, changed, deleted and changed in series.
+-- Timber lists' jobs: what F_Holz and its tabs read when a list is made, changed, deleted and changed in series.
 CREATE TABLE JALVEVIA_ESTPRO_POS (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_HAB INT NULL, ID_UPLOAD_FILES INT NULL)
 GO
 CREATE TABLE JALVEVIA_VDETAIL_IND (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_HAB INT NULL, ID_UPLOAD_FILES INT NULL)

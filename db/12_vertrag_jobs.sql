@@ -1,4 +1,4 @@
--- Issue 24: what the timber contract form (028 F_Vertrag) reads and writes on its quantities and prices, and what
+-- What the timber contract form (028 F_Vertrag) reads and writes on its quantities and prices, and what
 -- deleting a contract removes (plain T-SQL).
 -- The contract's price lines (ucVertragPreis_info: wfp_VERTRAG_PREIS_SEL; ucVertragPreis_edit's save).
 CREATE TABLE VERTRAG_PREIS (

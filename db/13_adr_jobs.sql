@@ -1,4 +1,4 @@
--- Issue 21's address jobs (F_Adresse from the address nodes and its tabs, ...): only the columns and tables they read.
+-- The address jobs (F_Adresse from the address nodes and its tabs, ...): only the columns and tables they read.
 -- The bank tab's price category picker.
 ALTER TABLE T_KAT_PREISE ADD LANG NVARCHAR(255) NULL
 GO

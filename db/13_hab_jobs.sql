@@ -1,4 +1,4 @@
--- Timber jobs (issue 22, H3-H6): what the lot presets, the notices and their serial change read and write.
+-- Timber jobs: what the lot presets, the notices and their serial change read and write.
 -- Lot presets (F_Losvorgabe's save): the organisation and user that made or changed a preset.
 ALTER TABLE LOS_VORGABE ADD ID_ACL INT NULL
 GO

@@ -1,4 +1,4 @@
--- Issue 25, the imports: the tables and columns the importers write (each written from its importer's SQL).
+-- The imports: the tables and columns the importers write (each written from its importer's SQL).
 -- Standing-timber protocols read from the field recorder's files (C_Imp_Steh): the head's growth region, its sixteen
 -- free relations and its cost unit, the growth regions, tariffs and diameter steps are made in 13_plan_jobs.sql.
 -- The IDs an import made, per user, organisation and import (C_ImportType.RunCustomImportAddOn), for the customer's

@@ -1,4 +1,4 @@
--- Issue 24, logistics: what the logistics records' forms (028 F_BRIRIVO_*) read and write (plain T-SQL).
+-- Logistics: what the logistics records' forms (028 F_BRIRIVO_*) read and write (plain T-SQL).
 -- Certificates of each logistics record (ucBRIRIVO_ControlsZert: one table per record kind, the same columns).
 CREATE TABLE T_ZERT_ART_TYP (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_T_ZERT_ART INT NULL, KURZ NVARCHAR(20) NULL, LANG NVARCHAR(50) NULL)
 GO

@@ -1,4 +1,4 @@
--- Issue 25, planning and operations: the columns, tables and rows the work orders, schedules, stores, protocols, plans
+-- Planning and operations: the columns, tables and rows the work orders, schedules, stores, protocols, plans
 -- and time recording read and write (callers named at each line).
 
 -- F_Auftrag: the map's zoom and the master-data filter flag of a work order header (bbiSpeichern, Run).

@@ -1,4 +1,4 @@
--- Issue 23: what the invoice form (028 F_Rech) and C_Rech read and write on an invoice's positions, deductions,
+-- What the invoice form (028 F_Rech) and C_Rech read and write on an invoice's positions, deductions,
 -- taxes and totals (plain T-SQL).
 -- The header's totals and cash discount switches (C_Rech.MakeMwst), price category, delivery kind, extra flags.
 ALTER TABLE RECH_KOPF ADD NETTOPREIS DECIMAL(18,2) NULL

@@ -1,4 +1,4 @@
--- What issue 21's address jobs read and write that no earlier file makes.
+-- What the address jobs read and write that no earlier file makes.
 -- F_ADR_Anderung (the selected addresses' mass change) loads the contribution and fee grids of its tabs (empty for a
 -- change of several addresses): ADR_BEITRAEGE (also ucAdrTabBeitrage, C_SyncADR) and ADR_GEBUHREN_FBG
 -- (wfp_ADR_GEBUHREN_FBG_SEL).

@@ -1,4 +1,4 @@
--- Issue 24, logistics (further): what transport orders (F_BRIRIVO_TA, ucBRIRIVO_ControlsTA), delivery notes and acceptance
+-- Logistics: what transport orders (F_BRIRIVO_TA, ucBRIRIVO_ControlsTA), delivery notes and acceptance
 -- slips read and write, each block naming its callers.
 -- The transport order: its key its exchange records name it by (GUID), internal remark, the exchange's address texts and
 -- notice/confirmation numbers as received (ucBRIRIVO_ControlsTA.RefreshData), its free fields (ucBRIRIVO_ControlsTAFrei).

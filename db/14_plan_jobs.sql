@@ -1,4 +1,4 @@
--- Issue 25 (planning), session 10: free GIS objects and their types (017 F_A_GEO_TYP_OBJECT, F_A_GTO).
+-- Planning: free GIS objects and their types (017 F_A_GEO_TYP_OBJECT, F_A_GTO).
 -- The tables a field may point at (F_A_GEO_TYP_OBJECT.ValueData lists the allowed ones in their order).
 ALTER TABLE T_GEO_TABELLE ADD UNZULASSIG BIT NOT NULL DEFAULT 0
 GO

@@ -1,4 +1,4 @@
--- What issue 21's quick edit of an address (F_AdresseDM, the main window's bbiBearbeitenQuick) reads that no earlier
+-- What the quick edit of an address (F_AdresseDM, the main window's bbiBearbeitenQuick) reads that no earlier
 -- file makes: its widgets load every tab of the address when the window opens.
 -- The address's own documents (the documents widget; the documents tab ucAdrTabDokumente, C_SyncADR write them).
 CREATE TABLE ADR_DOKUMENTE (
@@ -68,7 +68,7 @@ GO
 CREATE TABLE ADR_ARB_LOHN_FREI_WERT (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_ADR INT NOT NULL, TYP INT NOT NULL, WERT DECIMAL(18,4) NULL, DATUM_VON DATETIME NULL, DATUM_BIS DATETIME NULL,
     BEMERKUNG NVARCHAR(MAX) NULL, ID_USERS INT NULL, ID_USERS_ANDERUNG INT NULL, DATUM DATETIME NULL, DATUM_ANDERUNG DATETIME NULL)
 GO
--- Issue 18 (A11): the user's office documents (F_DokumenteOffice, node DOK_OFFICE; F_DokumenteRichEdit and
+-- The user's office documents (F_DokumenteOffice, node DOK_OFFICE; F_DokumenteRichEdit and
 -- F_DokumenteSpreadSheet write a document's file, the upload any file). The inserts name neither date: a new row is
 -- dated now, so that the window's "last 14 days" node lists it.
 CREATE TABLE T_DOKUMENTE_OFFICE_KAT (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, LANG NVARCHAR(255) NULL, LDNR INT NULL, UNZULASSIG BIT NULL)
@@ -87,7 +87,7 @@ CREATE TABLE DOKUMENTE_OFFICE (
     DATUM_ANDERUNG DATETIME NOT NULL DEFAULT (GETDATE())
 )
 GO
--- Issue 18 (A10): the calendar (F_Scheduler, node CALENDAR): an appointment's columns (C_Scheduler's query and mappings;
+-- The calendar (F_Scheduler, node CALENDAR): an appointment's columns (C_Scheduler's query and mappings;
 -- the adapter's command builder writes them), the organisation units and users it is shown to, and the resources.
 ALTER TABLE SCH_APPOINTMENTS ADD ID_ACL INT NULL
 GO

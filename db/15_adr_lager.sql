@@ -1,4 +1,4 @@
--- What issue 21's storage places tab of an address (017 ucAdrTabLagerplatz, C_Adr.RunAdrFormTab "Lager") writes that
+-- What the storage places tab of an address (017 ucAdrTabLagerplatz, C_Adr.RunAdrFormTab "Lager") writes that
 -- no earlier file makes (its address, place and position columns are in 15_adr_jobs.sql): the place's country, its
 -- state of use and who changed it when (the tab's save writes them after wfp_ADR_LAGER_INS).
 ALTER TABLE ADR_LAGERPLATZ ADD ID_T_NATIONEN INT NULL

@@ -1,4 +1,4 @@
--- Issue 25 P10 (session 12): the statement's form F_EUDR (ucEUDR, from the EUDR node): its kind of activity.
+-- The statement's form F_EUDR (ucEUDR, from the EUDR node): its kind of activity.
 -- The activity kinds an operator type may declare (TSP_OPERATOR_ACTIVITY), and both lists' picker columns.
 CREATE TABLE T_ACTIVITY_TYPE (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, KURZ NVARCHAR(50) NULL, LANG NVARCHAR(255) NULL, WERT NVARCHAR(50) NULL,
     STANDART BIT NULL, UNZULASSIG BIT NOT NULL DEFAULT 0, LDNR INT NULL)
@@ -46,7 +46,7 @@ CREATE TABLE AUFTRAG_EUDR_KOPF (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_EU
 GO
 CREATE TABLE CIM_KOPF_EUDR_KOPF (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_EUDR_KOPF INT NOT NULL, ID_CIM_KOPF INT NOT NULL)
 GO
--- Issue 25 P3 (session 12): the measure's plan page (F_OBRINO_Massnahme xtpPlan) for a care measure (ucOBRINO_PlanPflege):
+-- The measure's plan page (F_OBRINO_Massnahme xtpPlan) for a care measure (ucOBRINO_PlanPflege):
 -- the care plan itself, and its materials', free choices' and assortments' grids (each saved by the grid's own MERGE).
 CREATE TABLE OBRINO_PLAN_PFLEGE (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_OBRINO_KOPF INT NOT NULL, ID_USERS INT NULL, DATUM DATETIME NULL,
     ID_USERS_ANDERUNG INT NULL, DATUM_ANDERUNG DATETIME NULL, ID_T_NA INT NULL, ID_T_HOLZART_HIERACHIE1 INT NULL,

@@ -1,4 +1,4 @@
--- Issue 25 P2 (session 11): the forest management plan F_FBW_Betriebswerk. A plan (FBW_KOPF) describes the stands
+-- The forest management plan F_FBW_Betriebswerk. A plan (FBW_KOPF) describes the stands
 -- (T_QUASATOR) of its owner: per stand one stand description, and rows of forest functions, tree species, sites,
 -- planned and done measures (the form's grids, cust_wfp_FBW_*_SEL); map images saved per plan and stand.
 -- The stand description (the form's header fields of the stand focused in its tree).
@@ -87,7 +87,7 @@ CREATE TABLE FBW_KOPF_KARTE (
     KARTE VARBINARY(MAX) NULL
 )
 GO
--- Issue 25 P3 (session 11): measure planning F_OBRINO_Massnahme (C_OBRINO). A measure's kind (T_OBRINO_MASSNAHMEN) is a
+-- Measure planning F_OBRINO_Massnahme (C_OBRINO). A measure's kind (T_OBRINO_MASSNAHMEN) is a
 -- felling, care, planting, beetle or other measure (the five OBRINO_* nodes, C_OBRINO.GetID_T_MassnamheTyp).
 ALTER TABLE T_OBRINO_MASSNAHMEN ADD STANDART BIT NULL
 GO
@@ -241,7 +241,7 @@ CREATE TABLE OBRINO_KOPF_KARTE (
     KARTE VARBINARY(MAX) NULL
 )
 GO
--- Issue 25 P10 (session 11): EUDR statements submitted to the EUDR service through the program's web API (017 C_EUDR
+-- EUDR statements submitted to the EUDR service through the program's web API (017 C_EUDR
 -- serviceEudr_ExecuteDDSSubmit, 021 C_EudrService). The service account of an address (its password as C_Password
 -- stores it), the addresses a statement is made for, and a statement's products with their producers, species and
 -- the producers' plots.
@@ -296,7 +296,7 @@ CREATE TABLE EUDR_PRODUKT_PRODUZENT_GEOOBJEKT (
     BESCHREIBUNG NVARCHAR(255) NULL
 )
 GO
--- Issue 25 P11 (session 11): cadastral queries (F_BEVSchnitstelle): a query's point (from a GPX file's waypoint,
+-- Cadastral queries (F_BEVSchnitstelle): a query's point (from a GPX file's waypoint,
 -- F_BEVImpGPX, or typed in) and radius, and the parcels the cadastral service answers for it.
 CREATE TABLE BEV_ABFRAGEN_KOPF (
     ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,

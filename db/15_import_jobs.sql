@@ -1,4 +1,4 @@
--- Issue 25: the imports, further: CIM waybills (021 C_CIM_FB_Imp from 028 C_CIM.ImportCIM_Frachtbriefe) and the FHP import (below) (plain T-SQL).
+-- The imports: CIM waybills (021 C_CIM_FB_Imp from 028 C_CIM.ImportCIM_Frachtbriefe) and the FHP import (below) (plain T-SQL).
 -- A waybill file's parts go to the FB_ table of their element's name, linked by ID_FB_frachtbriefe; the file itself, its
 -- name, its message (the status after the name's last underscore) and a PDF of the same name are kept with the waybill.
 ALTER TABLE FB_frachtbriefe ADD absender NVARCHAR(255) NULL

@@ -1,4 +1,4 @@
--- Issue 24: the logistics notices' mail. The exchange mails sent (C_JALVEVIABase.InsertIntoJalveviaMAIL: one row a mail,
+-- The logistics notices' mail. The exchange mails sent (C_JALVEVIABase.InsertIntoJalveviaMAIL: one row a mail,
 -- its exchange record, the recipient's address, the mail's header and body, the sent message as EML_FILE).
 CREATE TABLE JALVEVIA_MAIL (
     ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,

@@ -1,4 +1,4 @@
--- Issue 24, logistics (further): the transport planning (F_BRIRIVO_TA_Plan, ribbon items bbiTAPlanAusWB/bbiTAPlanAusRech):
+-- Logistics: the transport planning (F_BRIRIVO_TA_Plan, ribbon items bbiTAPlanAusWB/bbiTAPlanAusRech):
 -- a contract quantity line's delivery plan and its quantities per period.
 -- The period the contract's plan is kept in (5: months), set when its first plan is saved (F_BRIRIVO_TA_Plan.Save_LieferPlan)
 -- and read with the plans (Load_LieferPlan, RefreshData's EDIT_PLAN).

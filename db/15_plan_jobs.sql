@@ -1,4 +1,4 @@
--- Issue 25 (planning), session 11: the crew schedule (F_Terminplan, C_TerminPlan).
+-- Planning: the crew schedule (F_Terminplan, C_TerminPlan).
 -- A worker's order on a day of the week (C_TerminPlan.getDS_PlanAll, PlanItem_Insert/_Update/_Delete).
 CREATE TABLE TERMIN_PLAN (
     ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,

@@ -1,4 +1,4 @@
--- Issue 25 (session 13): the measure's plan kinds as F_OBRINO_Massnahme's plan page shows them: timber harvest
+-- The measure's plan kinds as F_OBRINO_Massnahme's plan page shows them: timber harvest
 -- (ucOBRINO_PlanHE), planting (ucOBRINO_PlanPfanzung), bark beetle (ucOBRINO_PlanKafer); the planting's lookups' picker columns.
 ALTER TABLE T_OBRINO_PFLANZSCHUTZ ADD KURZ NVARCHAR(255) NULL
 GO

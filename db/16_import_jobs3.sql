@@ -1,4 +1,4 @@
--- Issue 25 P11 (session 13): the cadastral service's answer imported (017 C_BEVService.ImportsGeodata): each parcel's
+-- The cadastral service's answer imported (017 C_BEVService.ImportsGeodata): each parcel's
 -- outline as sent (GEO_POSITION_ORIG, in the file's projection) and in the standard SRID (GEO_POSITION), the owner's
 -- KG-EZ key and import date of each parcel row, the number of parcels on the query, and the land-use codes' names.
 CREATE TABLE GEO_POSITION_ORIG (

@@ -1,4 +1,4 @@
--- Issue 24, logistics (further): the transport planning by works (F_BRIRIVO_TA_PlanWerk, ribbon item bbiTAAssistantAusWerk,
+-- Logistics: the transport planning by works (F_BRIRIVO_TA_PlanWerk, ribbon item bbiTAAssistantAusWerk,
 -- shown for the client setting NG_CLIENT CALLANIX).
 -- The planning's own settings by name, for all users (ID_USERS NULL) or one (F_BRIRIVO_TA_PlanWerk.C_CallanixOptionen: a name
 -- asked for and missing is added empty; the operating hours and time slot of a wood sort, BETRIEBZEIT_VON_<sort>,

@@ -4,9 +4,9 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the parts the audit of issues 21 and 25 found without a test: the employees' overview (P14), the planning
-''' nodes' lists (P1, P5, P6, P8, P9, P10, P13), the recorder's protocol read in under another number (I7), the crew schedule's
-''' and the WFP import's refusals (P7, I3) and a stock booking changed (P8), as the main window opens them, behind the licence
+''' Addresses and planning: the employees' overview, the planning
+''' nodes' lists, the recorder's protocol read in under another number, the crew schedule's
+''' and the WFP import's refusals and a stock booking changed, as the main window opens them, behind the licence
 ''' check, on rows and files the tests make.
 ''' </summary>
 Public Class AddressPlanJobsTests

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Address jobs (issue 21) from the main window's address nodes, on a fresh stand-in database.
+''' Address jobs from the main window's address nodes, on a fresh stand-in database.
 ''' </summary>
 Public Class AdrJobs2Tests
     Inherits FreshDatabaseTest
@@ -374,7 +374,7 @@ Public Class AdrJobs2Tests
 
 End Class
 
-''' <summary>Address jobs (issue 21) of the main window's ribbon, behind the licence check as the main window is opened.</summary>
+''' <summary>Address jobs of the main window's ribbon, behind the licence check as the main window is opened.</summary>
 Public Class AdrJobs2MainWindowTests
     Inherits MainWindowTest
 

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Address jobs (issues 21 and 18) from the main window, behind the licence check as the main window is opened, on a fresh
+''' Address jobs from the main window, behind the licence check as the main window is opened, on a fresh
 ''' stand-in database.
 ''' </summary>
 Public Class AdrJobs3Tests

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Address tabs (issue 21) as the main window's tab items open them (C_Adr.RunAdrFormTab), behind the licence check as
+''' Address tabs as the main window's tab items open them (C_Adr.RunAdrFormTab), behind the licence check as
 ''' the main window is opened, on a fresh stand-in database.
 ''' </summary>
 Public Class AdrJobs4Tests

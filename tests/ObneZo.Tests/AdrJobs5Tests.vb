@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 21, further: the user's office documents from the main window, behind the licence check as the main window is
+''' The user's office documents from the main window, behind the licence check as the main window is
 ''' opened, on a fresh stand-in database.
 ''' </summary>
 Public Class AdrJobs5Tests

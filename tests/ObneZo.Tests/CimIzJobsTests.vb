@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24: rail consignment notes (CIM), evaluation centres, cockpit, contracts' sync, opened as the main window opens
+''' Rail consignment notes (CIM), evaluation centres, cockpit, contracts' sync, opened as the main window opens
 ''' them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class CimIzJobsTests

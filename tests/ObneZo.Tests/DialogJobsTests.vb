@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Jobs that pick a file in Mono's own open-file dialog (issues 21 and 25), from the main window behind the licence check,
+''' Jobs that pick a file in Mono's own open-file dialog, from the main window behind the licence check,
 ''' on a fresh stand-in database; the dialog is answered as a user answers it.
 ''' </summary>
 Public Class DialogJobsTests

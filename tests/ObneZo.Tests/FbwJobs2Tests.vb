@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, forest planning (P10, P3): the EUDR statement form and the measures' other pages, opened as the main window
+''' Forest planning: the EUDR statement form and the measures' other pages, opened as the main window
 ''' opens them, on rows the tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class FbwJobs2Tests

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25 (EUDR and measures), further: the EUDR statement's timber-entries page and the measure's other pages, opened as
+''' EUDR and measures: the EUDR statement's timber-entries page and the measure's other pages, opened as
 ''' the main window opens them, behind the licence check, on rows the tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class FbwJobs3Tests

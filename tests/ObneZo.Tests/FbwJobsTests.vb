@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, forest planning: the forest management plan, opened as the main window opens it, on rows the tests make, on a
+''' Forest planning: the forest management plan, opened as the main window opens it, on rows the tests make, on a
 ''' fresh stand-in database.
 ''' </summary>
 Public Class FbwJobsTests
@@ -210,9 +210,9 @@ Public Class FbwJobsTests
 
 End Class
 
-''' <summary>Issue 25 in the main window (behind the licence check): the care measures' node lists a measure (P3); EUDR
+''' <summary>Forest planning in the main window (behind the licence check): the care measures' node lists a measure; EUDR
 ''' statements of the EUDR node submitted to the program's web API, here a receiver on this machine at the address of
-''' the option OBNEZO_WEBAPI_URL (P10).</summary>
+''' the option OBNEZO_WEBAPI_URL.</summary>
 Public Class FbwJobsMainWindowTests
     Inherits MainWindowTest
 

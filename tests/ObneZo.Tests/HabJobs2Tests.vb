@@ -4,7 +4,7 @@ Imports Xunit
 Imports ObneZo.Tests.HabJobsTests
 
 ''' <summary>
-''' Timber (issue 22, further): stack members deleted from the timber list's entry form, the serial change of notices.
+''' Timber: stack members deleted from the timber list's entry form, the serial change of notices.
 ''' </summary>
 Public Class HabJobs2Tests
     Inherits FreshDatabaseTest

@@ -8,7 +8,7 @@ Imports ObneZo.Tests.HabJobsTests
 Imports ObneZo.Tests.HabJobs2Tests
 
 ''' <summary>
-''' Timber (issue 22, further): the forwarder's print of the notices' serial change, the pile map's export and text.
+''' Timber: the forwarder's print of the notices' serial change, the pile map's export and text.
 ''' </summary>
 Public Class HabJobs3Tests
     Inherits FreshDatabaseTest

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Timber lists (issue 22): F_Holz opened from the main window's timber node, on a fresh stand-in database.
+''' Timber lists: F_Holz opened from the main window's timber node, on a fresh stand-in database.
 ''' </summary>
 Public Class HabJobsTests
     Inherits FreshDatabaseTest

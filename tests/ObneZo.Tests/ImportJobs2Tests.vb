@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the imports, further: a file the test writes into the import folder is listed on its node of the main window,
+''' The imports: a file the test writes into the import folder is listed on its node of the main window,
 ''' selected and read in with Einlesen; the records made from it are listed on their node. Behind the licence check.
 ''' </summary>
 Public Class ImportJobs2Tests

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the imports, further: a file the test writes into the import folder is read in from its node of the main window
+''' The imports: a file the test writes into the import folder is read in from its node of the main window
 ''' with Einlesen, as the main window does. Behind the licence check.
 ''' </summary>
 Public Class ImportJobs3Tests

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, the imports: a file the test makes in the user's import folder is listed on its node of the main window,
+''' The imports: a file the test makes in the user's import folder is listed on its node of the main window,
 ''' selected and read in with Einlesen, as the main window does; the imported records are then listed on their node.
 ''' The main window is opened behind the licence check (the modules' seats as a valid key gives them).
 ''' </summary>

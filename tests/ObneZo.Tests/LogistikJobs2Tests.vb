@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24, logistics (further): the transport assistant and planning, deleting transport orders, delivery notes and
+''' Logistics: the transport assistant and planning, deleting transport orders, delivery notes and
 ''' acceptance slips, opened as the main window opens them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs2Tests

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24, logistics (further): the transport assistant from a customer's contract and the transport planning, opened
+''' Logistics: the transport assistant from a customer's contract and the transport planning, opened
 ''' as the main window opens them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs3Tests

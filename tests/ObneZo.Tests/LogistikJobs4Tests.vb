@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24, logistics (further): the transport planning by works and a delivery confirmation's exchange mail, run as the
+''' Logistics: the transport planning by works and a delivery confirmation's exchange mail, run as the
 ''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs4Tests

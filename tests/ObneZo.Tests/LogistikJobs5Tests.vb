@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issues 22 and 24, what no earlier test covered: the main window's copy of transport orders, delivery notes and delivery
+''' Timber and logistics records: the main window's copy of transport orders, delivery notes and delivery
 ''' confirmations, the notices' serial change of their header data, the copy of timber entries into another list; run as the
 ''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>

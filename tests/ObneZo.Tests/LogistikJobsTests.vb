@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24, logistics: the records' forms opened as the main window's nodes open them (C_Main_TreeView), on rows the
+''' Logistics: the records' forms opened as the main window's nodes open them (C_Main_TreeView), on rows the
 ''' tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class LogistikJobsTests

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24: the wood-ready notices' mail, the rail consignment notes' leftovers (undoing a reconciliation, copying a
+''' The wood-ready notices' mail, the rail consignment notes' leftovers (undoing a reconciliation, copying a
 ''' note, reconciling from a note) and the standing-timber centre, opened as the main window opens them on rows the tests
 ''' make, behind the licence check.
 ''' </summary>

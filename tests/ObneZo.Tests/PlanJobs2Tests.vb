@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, planning, further jobs: the crew schedule, opened as the main window opens it, on rows the tests make, on a
+''' Planning jobs: the crew schedule, opened as the main window opens it, on rows the tests make, on a
 ''' fresh stand-in database.
 ''' </summary>
 Public Class PlanJobs2Tests
@@ -133,7 +133,7 @@ Public Class PlanJobs2Tests
 
 End Class
 
-''' <summary>Issue 25: saves whose SQL is a MERGE, through the forms as the main window opens them, behind the licence check.</summary>
+''' <summary>Saves whose SQL is a MERGE, through the forms as the main window opens them, behind the licence check.</summary>
 Public Class AppConfigJobsTests
     Inherits MainWindowTest
 

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 25, planning and operations: work orders, schedules, stores, protocols, plans and time recording, opened as the
+''' Planning and operations: work orders, schedules, stores, protocols, plans and time recording, opened as the
 ''' main window opens them, on rows the tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class PlanJobsTests
@@ -449,7 +449,7 @@ Public Class PlanJobsTests
 
 End Class
 
-''' <summary>Issue 25 P12 in the main window (behind the licence check): the free objects' group with 027's list generators.</summary>
+''' <summary>Free objects in the main window (behind the licence check): the free objects' group with 027's list generators.</summary>
 Public Class PlanJobsMainWindowTests
     Inherits MainWindowTest
 

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 23, further: serial invoices, timber positions and instalments, the serial print's refusals (028 F_Rech,
+''' Serial invoices, timber positions and instalments, the serial print's refusals (028 F_Rech,
 ''' F_Rech_AutomAbrech), on rows the tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class RechJobs2Tests

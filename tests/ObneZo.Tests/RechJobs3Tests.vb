@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 23, the parts no earlier test covered: an offer printed through the report program, the SEPA files in the
+''' Invoices and offers: an offer printed through the report program, the SEPA files in the
 ''' chosen schema version, a receipt listed on its node; behind the licence check, on a fresh stand-in database.
 ''' </summary>
 Public Class RechJobs3Tests

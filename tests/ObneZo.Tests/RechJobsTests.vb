@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 23: invoices (028 F_Rech), opened as the main window's invoice nodes open them (C_Main_TreeView), on rows the
+''' Invoices (028 F_Rech), opened as the main window's invoice nodes open them (C_Main_TreeView), on rows the
 ''' tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class RechJobsTests

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, the reports' rest: a custom report as a ribbon add-on, opened as the main window opens it (user 1 of
+''' Reports: a custom report as a ribbon add-on, opened as the main window opens it (user 1 of
 ''' organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class ReportJobsTests

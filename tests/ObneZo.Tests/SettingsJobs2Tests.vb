@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber input control, custom navigation, the catalogues and the nodes' reports, opened as
+''' The timber input control, custom navigation, the catalogues and the nodes' reports, opened as
 ''' the main window opens them (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs2Tests

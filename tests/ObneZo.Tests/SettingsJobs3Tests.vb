@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: a custom report template, the report converter, the internet settings, combined models, the full-text search, the preview row, opened as the main window opens them
+''' A custom report template, the report converter, the internet settings, combined models, the full-text search, the preview row, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs3Tests

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, further: the timber entry's cursor order and follow-up fields, and the forest sites (M4), opened as the main window opens them
+''' The timber entry's cursor order and follow-up fields, and the forest sites, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs4Tests
@@ -109,7 +109,7 @@ Public Class SettingsJobs4Tests
         Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM HAB").Rows(0)(0)))
     End Sub
 
-    ''' <summary>Issue 26 M4: the forest sites from their settings node (017 F_A_T_QUASATOR): a new site saved and listed; a second
+    ''' <summary>The forest sites from their settings node (017 F_A_T_QUASATOR): a new site saved and listed; a second
     ''' one of the same organisation, owner and unit refused by its duplicate check (UniqueValue, FE-SD-01).</summary>
     <Fact>
     Public Sub ForestSites_ANewSiteSavedFromItsNode_ADuplicateRefused()
@@ -137,7 +137,7 @@ Public Class SettingsJobs4Tests
         Assert.Equal("1 12 Nordhang", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ACL_ORG, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
-    ''' <summary>Issue 26 M4: a forest site the test makes, with one map area, from its settings node: its areas removed
+    ''' <summary>A forest site the test makes, with one map area, from its settings node: its areas removed
     ''' (bbiFlaecheDel), changed (Bearbeiten, Speichern), copied under another unit, and deleted (Löschen); the copy stays.</summary>
     <Fact>
     Public Sub ForestSites_ASiteChangedCopiedAndDeletedFromItsNode_ItsAreasRemoved()
@@ -170,7 +170,7 @@ Public Class SettingsJobs4Tests
         Assert.Equal("2 8 Jungholz", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, WO1, ORTSNAME FROM T_QUASATOR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
-    ''' <summary>Issue 26 M4: the forest site picked (bbiAuswahl) in the window a new timber entry's site picker opens
+    ''' <summary>The forest site picked (bbiAuswahl) in the window a new timber entry's site picker opens
     ''' (ucHabHDS, RunHelp): the entry takes the site.</summary>
     <Fact>
     Public Sub ForestSites_ASitePickedForATimberEntry()
@@ -211,7 +211,7 @@ Public Class SettingsJobs4Tests
         Assert.Equal("1 A7", picked)
     End Sub
 
-    ''' <summary>Issue 26 M4: a text and an area drawn with the map tools (bbiAddText, bbiAddPolygon, F_GMapAddGeo) on a forest site
+    ''' <summary>A text and an area drawn with the map tools (bbiAddText, bbiAddPolygon, F_GMapAddGeo) on a forest site
     ''' the test makes, from its settings node with the map shown: stored with the site (SaveGeoData) and drawn on the site's map
     ''' when it is opened again.</summary>
     <Fact>

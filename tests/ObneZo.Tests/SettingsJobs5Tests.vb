@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26, audit: the parts no other test covered, opened as the main window opens them (user 1 of organisation 1) on a
+''' Settings: tasks, appearance, skins, cost projects, special tables, districts and previews, opened as the main window opens them (user 1 of organisation 1) on a
 ''' fresh stand-in database.
 ''' </summary>
 Public Class SettingsJobs5Tests

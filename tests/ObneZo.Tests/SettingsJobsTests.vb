@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 26: selections, models, settings and the other jobs of the main window's ribbon, opened as the main window
+''' Selections, models, settings and the other jobs of the main window's ribbon, opened as the main window
 ''' opens them behind the licence check (user 1 of organisation 1, the modules' seats as a valid key gives them).
 ''' </summary>
 Public Class SettingsJobsTests

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Issue 24: timber contracts (028 F_Vertrag) and forest-care contracts (017 F_Waldpflegevertrag), opened as the main
+''' Timber contracts (028 F_Vertrag) and forest-care contracts (017 F_Waldpflegevertrag), opened as the main
 ''' window's nodes open them (C_Main_TreeView), on rows the tests make, on a fresh stand-in database.
 ''' </summary>
 Public Class VertragJobsTests

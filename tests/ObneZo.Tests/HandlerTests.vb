@@ -3,14 +3,14 @@ Imports DorlaVex
 Imports Xunit
 
 ''' <summary>
-''' Issue 19: the handlers of the forest-owner tab's association and of F_BM_Map's new map, items grid style and
+''' The handlers of the forest-owner tab's association and of F_BM_Map's new map, items grid style and
 ''' overview changes, on a fresh stand-in database (made from db/).
 ''' </summary>
 Public Class HandlerTests
     Inherits FreshDatabaseTest
 
     Public Sub New()
-        MyBase.New("obnezo-issue19-")
+        MyBase.New("obnezo-handlers-")
     End Sub
 
     Private Shared Function Field(o As Object, name As String) As Object
