@@ -1,4 +1,4 @@
-// Stand-in for the Outlook interop library: the mail and contact items of the in-memory store (OutlookSession).
+// Stand-in for the Outlook interop library: the mail and contact items of the store (OutlookSession).
 // There is no mail server: a sent mail goes straight to Sent Items, and no window shows an item.
 using System;
 using System.Collections.Generic;
@@ -50,17 +50,15 @@ namespace Microsoft.Office.Interop.Outlook
             ((ItemsClass)OutlookSession.Current.GetDefaultFolder(OlDefaultFolders.olFolderSentMail).Items).Add(this);
         }
 
-        /// <summary>No window is shown here: it returns at once, as when the user closes the mail unsent.</summary>
-        public void Display(object modal = null) { }
+        /// <summary>No window is shown here: it returns at once, as when the user closes the mail unsent and keeps it:
+        /// a new mail goes to Drafts, where the user finds it.</summary>
+        public void Display(object modal = null) { Save(); }
 
-        /// <summary>Writes the mail as headers and body text (not Outlook's binary .msg format), whatever the type.</summary>
-        public void SaveAs(string path, object type = null)
-        {
-            File.WriteAllText(path,
-                "From: " + SenderEmailAddress + "\r\nTo: " + To + "\r\nCC: " + CC + "\r\nSubject: " + Subject +
-                "\r\nDate: " + (SentOn != default(DateTime) ? SentOn : ReceivedTime).ToString("R") + "\r\n\r\n" +
-                (BodyFormat == OlBodyFormat.olFormatHTML ? HTMLBody : Body));
-        }
+        /// <summary>Writes the mail as a MIME message (.eml; not Outlook's binary .msg format), whatever the type.</summary>
+        public void SaveAs(string path, object type = null) { Write(path); }
+
+        internal override string Extension { get { return ".eml"; } }
+        internal override void Write(string path) { StoreFiles.ToMime(this).WriteTo(path); }
     }
 
     public class ContactItemClass : StoreItem, ContactItem
@@ -93,11 +91,16 @@ namespace Microsoft.Office.Interop.Outlook
         public string Email3Address { get; set; }
         /// <summary>Keeps the contact in its folder, a new one in Contacts.</summary>
         public void Save() { SaveTo(OlDefaultFolders.olFolderContacts); }
+
+        internal override string Extension { get { return ".vcf"; } }
+        internal override void Write(string path) { File.WriteAllText(path, StoreFiles.ToVCard(this)); }
     }
 
     public class AttachmentsClass : Attachments
     {
         readonly List<object> list = new List<object>();
+        /// <summary>The attached files' paths (or a read mail's parts).</summary>
+        internal IList<object> Items { get { return list; } }
         public int Count { get { return list.Count; } }
         public object Add(object source, object type = null, object position = null, object displayName = null)
         {

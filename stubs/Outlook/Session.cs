@@ -1,6 +1,6 @@
-// Stand-in for the Outlook interop library: the session's store, held in memory for the life of the process
-// (default folders with their subfolders and items, accounts, categories). Nothing is read from or written to a
-// mail server; a test or the program fills the folders.
+// Stand-in for the Outlook interop library: the session's store (default folders with their subfolders and items,
+// accounts, categories). Nothing is read from or written to a mail server. With OBNEZO_OUTLOOK_DIR set, the folders
+// are read from and written to directories under it (StoreFiles); else they are held in memory for the process.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -24,10 +24,12 @@ namespace Microsoft.Office.Interop.Outlook
             lock (defaults)
             {
                 FolderClass f;
-                if (!defaults.TryGetValue(folderType, out f))
+                var root = StoreFiles.Root;
+                var dir = root == null ? null : System.IO.Path.Combine(root, DefaultName(folderType));
+                if (!defaults.TryGetValue(folderType, out f) || f.Directory != dir)
                 {
-                    f = new FolderClass(DefaultName(folderType));
-                    defaults.Add(folderType, f);
+                    f = new FolderClass(DefaultName(folderType), dir);
+                    defaults[folderType] = f;
                 }
                 return f;
             }
@@ -56,16 +58,28 @@ namespace Microsoft.Office.Interop.Outlook
     {
         readonly FoldersClass folders = new FoldersClass();
         readonly ItemsClass items;
-        public FolderClass(string name) { Name = name; items = new ItemsClass(this); }
+        /// <summary>The folder's directory in the store's folder, or null in memory.</summary>
+        internal readonly string Directory;
+        public FolderClass(string name) : this(name, null) { }
+        internal FolderClass(string name, string directory)
+        {
+            Name = name; Directory = directory; items = new ItemsClass(this);
+            if (directory == null) return;
+            System.IO.Directory.CreateDirectory(directory);
+            foreach (var d in System.IO.Directory.GetDirectories(directory).OrderBy(d => d))
+                folders.Add(new FolderClass(System.IO.Path.GetFileName(d), d));
+        }
         public string Name { get; set; }
         public Folders Folders { get { return folders; } }
-        public Items Items { get { return items; } }
+        /// <summary>The folder's items; in the store's folder, files put there since are read in, removed ones dropped.</summary>
+        public Items Items { get { if (Directory != null) items.Read(Directory); return items; } }
     }
 
     public class FoldersClass : Folders
     {
         readonly List<MAPIFolder> list = new List<MAPIFolder>();
         public int Count { get { return list.Count; } }
+        internal void Add(MAPIFolder folder) { list.Add(folder); }
         /// <summary>By 1-based position or by name.</summary>
         public MAPIFolder this[object index]
         {
@@ -88,19 +102,38 @@ namespace Microsoft.Office.Interop.Outlook
         public int Count { get { return list.Count; } }
         public object this[object index] { get { return list[Convert.ToInt32(index) - 1]; } }
 
-        /// <summary>Puts an item into the folder (a mail delivered, an item moved here); it gets an EntryID.</summary>
+        /// <summary>Puts an item into the folder (a mail delivered, an item moved here); it gets an EntryID, and in the
+        /// store's folder its file moves here.</summary>
         public void Add(object item)
         {
             var s = item as StoreItem;
             if (s != null)
             {
-                if (s.Folder != null) ((ItemsClass)s.Folder.Items).Remove(item);
+                if (s.Folder != null) { ((ItemsClass)s.Folder.Items).Remove(item); s.DeleteFile(); }
                 s.Folder = Folder;
                 if (string.IsNullOrEmpty(s.EntryID)) s.EntryID = Guid.NewGuid().ToString("N").ToUpperInvariant();
+                s.WriteFile();
             }
             list.Add(item);
         }
         internal void Remove(object item) { list.Remove(item); }
+
+        /// <summary>Reads the items of the folder's directory that are not in the list yet and drops those whose file is gone.</summary>
+        internal void Read(string directory)
+        {
+            var files = System.IO.Directory.GetFiles(directory).OrderBy(f => f).ToList();
+            var names = new HashSet<string>(files.Select(System.IO.Path.GetFileNameWithoutExtension), StringComparer.OrdinalIgnoreCase);
+            list.RemoveAll(o => o is StoreItem && !names.Contains(((StoreItem)o).EntryID));
+            var known = new HashSet<string>(list.OfType<StoreItem>().Select(o => o.EntryID), StringComparer.OrdinalIgnoreCase);
+            foreach (var f in files)
+            {
+                if (known.Contains(System.IO.Path.GetFileNameWithoutExtension(f))) continue;
+                var item = StoreFiles.Read(f);
+                if (item == null) continue;
+                item.Folder = Folder;
+                list.Add(item);
+            }
+        }
 
         /// <summary>Orders the items by the named property (items without it keep their place at the end).</summary>
         public void Sort(string property, object descending)
@@ -129,7 +162,14 @@ namespace Microsoft.Office.Interop.Outlook
         protected void SaveTo(OlDefaultFolders defaultFolder)
         {
             if (Folder == null) ((ItemsClass)OutlookSession.Current.GetDefaultFolder(defaultFolder).Items).Add(this);
+            else WriteFile();
         }
+        /// <summary>The file's extension and content in the store's folder.</summary>
+        internal abstract string Extension { get; }
+        internal abstract void Write(string path);
+        string FilePath { get { return Folder == null || Folder.Directory == null ? null : System.IO.Path.Combine(Folder.Directory, EntryID + Extension); } }
+        internal void WriteFile() { if (FilePath != null) Write(FilePath); }
+        internal void DeleteFile() { if (FilePath != null && System.IO.File.Exists(FilePath)) System.IO.File.Delete(FilePath); }
     }
 
     public class AccountsClass : Accounts

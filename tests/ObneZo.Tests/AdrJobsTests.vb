@@ -3,7 +3,7 @@ Imports Xunit
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
 ''' <summary>
-''' The address jobs over Outlook (the stand-in session, filled here) on a fresh stand-in database.
+''' The address jobs over Outlook (the stand-in session, filled here or read from its folder) on a fresh stand-in database.
 ''' </summary>
 Public Class AdrJobsTests
     Inherits FreshDatabaseTest
@@ -20,12 +20,14 @@ Public Class AdrJobsTests
     Public Sub OutlookImport_OfTheAddressJournal_AssignsTheMailsOfItsAddress()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'huber@wald.de')")
         Dim subject As String = "Holzliste " & Guid.NewGuid.ToString("N")
-        Dim inbox = CType(Folder(Outlook.OlDefaultFolders.olFolderInbox).Items, Outlook.ItemsClass)
-        Dim mine As New Outlook.MailItemClass With {.Subject = subject, .Body = "Die Liste anbei.", .SenderName = "Huber",
-            .SenderEmailAddress = "huber@wald.de", .To = "buero@obnezo.de", .ReceivedTime = Now.AddHours(-1)}
-        inbox.Add(mine)
-        inbox.Add(New Outlook.MailItemClass With {.Subject = "Werbung", .SenderEmailAddress = "info@shop.de",
-            .To = "buero@obnezo.de", .ReceivedTime = Now.AddHours(-2)})
+        ' Outlook's inbox is read from the store's folder: two mails put there as files.
+        Dim store = Path.Combine(_dir, "outlook")
+        Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", store)
+        Directory.CreateDirectory(Path.Combine(store, "Inbox"))
+        For Each m In {Tuple.Create("huber", "Huber <huber@wald.de>", subject, -1), Tuple.Create("werbung", "info@shop.de", "Werbung", -2)}
+            File.WriteAllText(Path.Combine(store, "Inbox", m.Item1 & ".eml"), "From: " & m.Item2 & vbCrLf & "To: buero@obnezo.de" & vbCrLf & "Subject: " & m.Item3 & vbCrLf &
+                "Date: " & MimeKit.Utils.DateUtils.FormatDate(Now.AddHours(m.Item4)) & vbCrLf & vbCrLf & "Die Liste anbei." & vbCrLf)
+        Next
 
         ' As the journal tab's import item opens it; the user picks the inbox and imports the ticked mails.
         Dim failure As Exception = Nothing
@@ -51,6 +53,7 @@ Public Class AdrJobsTests
                 f.Run("1")
             Finally
                 LanviVo.C_SharedData.ID_User = userBefore
+                Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", Nothing)
             End Try
         End Using
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
@@ -59,8 +62,8 @@ Public Class AdrJobsTests
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal(1, CInt(t.Rows(0)("ID_ADR")))
         Assert.Equal(subject, t.Rows(0)("BETREFF").ToString)
-        Assert.Equal("Die Liste anbei.", t.Rows(0)("NOTIZ").ToString)
-        Assert.Equal(mine.EntryID, t.Rows(0)("ENTRY_ID").ToString)
+        Assert.Equal("Die Liste anbei.", t.Rows(0)("NOTIZ").ToString.TrimEnd())
+        Assert.Equal("huber", t.Rows(0)("ENTRY_ID").ToString)
     End Sub
 
     <Fact>

@@ -73,9 +73,9 @@ Public Class ObneZoReportsTests
 
     <Fact>
     Public Sub Pnrx_Invoice_SavesTheFilledReportAndPrintsItsPath()
-        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'SAEGE', N'Sägewerk Berger', N'Talweg 3', N'4020', N'Linz')")
+        Exec("INSERT INTO ADR (KURZ, NUMMER, FIRMA, STRASSE, PLZ, ORT) VALUES (N'SAEGE', N'K-4711', N'Sägewerk Berger', N'Talweg 3', N'4020', N'Linz')")
         Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
-        Exec("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, RE_NUMMER, BERICHTART, DATUM_RECH, BRUTTOPREIS) VALUES (1, 1, N'RE-2026-17', N'Rechnung', '2026-03-02', 1130.00)")
+        Exec("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, RE_NUMMER, BERICHTART, DATUM_RECH, BRUTTOPREIS, SKONTO1) VALUES (1, 1, N'RE-2026-17', N'Rechnung', '2026-03-02', 1130.00, 2.5)")
         Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 12.5, 1, 1000.00, 13)")
         Exec("INSERT INTO RECH_HOLZ (ID_RECH_KOPF, SUBTOTAL, MENGE, ID_T_ME, PREIS, MWST) VALUES (1, 1, 12.5, 1, 1000.00, 13)")
 
@@ -88,6 +88,13 @@ Public Class ObneZoReportsTests
         ' The timber rows from C_R_Rech.GenTabrowHolz: caption row, one row per position (the subtotal left out).
         Assert.Contains("Menge" & vbTab & "ME" & vbTab & "Preis" & vbTab & "MwSt", lines)
         Assert.Single(lines, Function(l) l.StartsWith("12") AndAlso l.Contains(vbTab & "Fm" & vbTab))
+        ' The customer block and the gross total with its cash discount come from the report's other queries.
+        Assert.Contains("K-4711", lines)
+        Assert.Contains("Sägewerk Berger", lines)
+        Assert.Contains("Talweg 3", lines)
+        Assert.Contains("Linz", lines)
+        Assert.Contains("1.130,00", lines)
+        Assert.Contains("28,25", lines)
     End Sub
 
     <Fact>

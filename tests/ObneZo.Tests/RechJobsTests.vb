@@ -372,7 +372,12 @@ Public Class RechJobsTests
         Assert.Equal("RE-1", k("NUMMER").ToString)
         Assert.False(IsDBNull(k("DATUM_FREIGABE")))
         ' Its print stored, and the printed batch exported (the PDF the viewer shows).
-        Assert.Equal("RE-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)(0).ToString)
+        Dim d = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT, RECH_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Assert.Equal("RE-1_300.pdf", d(0).ToString)
+        ' A PDF whose pages hold the printed customer and gross total (10 x 12 and 20 % tax).
+        Dim text = SettingsJobsTests.PdfText(CType(d(1), Byte()))
+        Assert.Contains("Muster", text)
+        Assert.Contains("144,00", text)
         Assert.Single(IO.Directory.GetFiles(_dir, "Export_*.pdf"))
     End Sub
 

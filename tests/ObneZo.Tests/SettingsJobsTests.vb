@@ -234,10 +234,26 @@ Public Class SettingsJobsTests
         Assert.True(missing)
         Dim written = Directory.GetFiles(print).Select(Function(x) Path.GetExtension(x)).OrderBy(Function(x) x).ToArray()
         Assert.Equal({".csv", ".html", ".mht", ".pdf", ".rtf", ".txt", ".xls", ".xlsx"}, written)
-        For Each ext In {".csv", ".html", ".txt"}
-            Assert.Contains("Müller", File.ReadAllText(Directory.GetFiles(print, "*" & ext).Single()))
+        Dim exported = Function(ext As String) Directory.GetFiles(print, "*" & ext).Single()
+        For Each ext In {".csv", ".html", ".mht", ".txt"}
+            Assert.Contains(If(ext = ".mht", "MIME-Version", "Müller"), File.ReadAllText(exported(ext)))
         Next
+        Assert.StartsWith("{\rtf", File.ReadAllText(exported(".rtf")))
+        ' The workbook's cells and the PDF's page text read back.
+        Using x = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(exported(".xlsx"), False)
+            Dim cells = x.WorkbookPart.WorksheetParts.Single().Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)().Select(Function(c) c.InnerText).ToList()
+            Assert.Contains("Müller", cells)
+            Assert.Contains("Bonn", cells)
+        End Using
+        Assert.Contains("Müller", PdfText(File.ReadAllBytes(exported(".pdf"))))
     End Sub
+
+    ''' <summary>The text of a PDF file's pages, as a PDF reader finds it.</summary>
+    Friend Shared Function PdfText(pdf As Byte()) As String
+        Using d = UglyToad.PdfPig.PdfDocument.Open(pdf)
+            Return String.Join(vbLf, d.GetPages().Select(Function(p) p.Text))
+        End Using
+    End Function
 
     ''' <summary>Runs pOpen (which shows a form of type T modally, as the main window opens it) and pStep on that form once it is shown; the form is closed after.</summary>
     Private Function OnForm(Of T As Form)(ByVal pOpen As Action(Of Form), ByVal pStep As Action(Of T)) As Exception

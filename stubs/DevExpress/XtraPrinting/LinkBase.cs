@@ -29,9 +29,12 @@ namespace DevExpress.XtraPrinting
             var lines = PrintingSystemBase.Lines;
             lines.Clear();
             var hf = PageHeaderFooter as PageHeaderFooter;
-            if (hf != null && hf.Header.Line != "") lines.Add(hf.Header.Line);
-            lines.AddRange(GetBodyLines());
-            if (hf != null && hf.Footer.Line != "") lines.Add(hf.Footer.Line);
+            var body = new List<string>(GetBodyLines());
+            // The stand-in's pages: the PDF export's lines a page (PdfLines); the header stands on the first, the footer on the last.
+            int pages = Math.Max(1, (body.Count + 2 + Native.PdfLines.LinesPerPage - 1) / Native.PdfLines.LinesPerPage);
+            if (hf != null && hf.Header.Line(1, pages) != "") lines.Add(hf.Header.Line(1, pages));
+            lines.AddRange(body);
+            if (hf != null && hf.Footer.Line(pages, pages) != "") lines.Add(hf.Footer.Line(pages, pages));
         }
         public void Print() { CreateDocument(); PrintingSystemBase.Print(); }
 

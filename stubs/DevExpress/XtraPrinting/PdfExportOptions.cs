@@ -1,7 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraPrinting.PdfExportOptions.
 namespace DevExpress.XtraPrinting
 {
-    /// <summary>PDF export settings; the stand-in's export writes the document's text lines and reads none of them.</summary>
+    /// <summary>PDF export settings; the stand-in's export takes the document title.</summary>
     public class PdfExportOptions
     {
         public PdfDocumentOptions DocumentOptions { get; } = new PdfDocumentOptions();

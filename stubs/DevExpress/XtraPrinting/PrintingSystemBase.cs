@@ -9,8 +9,8 @@ using System.IO;
 namespace DevExpress.XtraPrinting
 {
     /// <summary>
-    /// Holds the document a link made: its text, one line a header, row or footer. Export writes these lines
-    /// (the plain part; nothing is laid out or rendered), printing sends them to the printer.
+    /// Holds the document a link made: its text, one line a header, row or footer. SaveDocument writes these lines,
+    /// ExportToPdf lays them out as PDF pages (PdfLines), printing sends them to the printer.
     /// </summary>
     public class PrintingSystemBase : Component
     {
@@ -22,13 +22,13 @@ namespace DevExpress.XtraPrinting
         public CommandVisibility GetCommandVisibility(PrintingSystemCommand command) { CommandVisibility v; return commands.TryGetValue(command, out v) ? v : CommandVisibility.All; }
         /// <summary>Reads a document saved by XtraReport.SaveDocument (its printed lines).</summary>
         public void LoadDocument(string filePath) { Lines.Clear(); Lines.AddRange(File.ReadAllLines(filePath)); }
-        public void ExportToPdf(string filePath) { File.WriteAllLines(filePath, Lines); }
-        public void ExportToPdf(string filePath, PdfExportOptions options) { ExportToPdf(filePath); }
-        public void SaveDocument(Stream stream) { ExportToPdf(stream); }
+        public void ExportToPdf(string filePath) { ExportToPdf(filePath, null); }
+        public void ExportToPdf(string filePath, PdfExportOptions options) { Native.PdfLines.Write(Lines, filePath, options == null ? null : options.DocumentOptions.Title); }
+        public void SaveDocument(Stream stream) { var w = new StreamWriter(stream); foreach (var l in Lines) w.WriteLine(l); w.Flush(); }
         public void LoadDocument(Stream stream) { Lines.Clear(); var r = new StreamReader(stream); string l; while ((l = r.ReadLine()) != null) Lines.Add(l); }
         /// <summary>The stand-in renders text lines, not bricks: the document has no pages to walk.</summary>
         public DevExpress.XtraPrinting.Native.PrintingDocument Document { get; } = new DevExpress.XtraPrinting.Native.PrintingDocument();
-        public void ExportToPdf(Stream stream) { var w = new StreamWriter(stream); foreach (var l in Lines) w.WriteLine(l); w.Flush(); }
+        public void ExportToPdf(Stream stream) { Native.PdfLines.Write(Lines, stream, null); }
         /// <summary>Raises StartPrint, then prints the lines on the default printer.</summary>
         public void Print()
         {

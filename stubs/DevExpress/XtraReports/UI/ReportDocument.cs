@@ -10,10 +10,12 @@ namespace DevExpress.XtraReports.UI
     /// from their bindings and collects the printed text.</summary>
     internal class ReportDocument
     {
-        private static readonly System.Text.RegularExpressions.Regex FieldRx = new System.Text.RegularExpressions.Regex(@"^\[([^\[\]]+)\]$");
+        private static readonly System.Text.RegularExpressions.Regex EmbeddedRx = new System.Text.RegularExpressions.Regex(@"\[([^\[\]]+)\]");
         private static readonly System.Text.RegularExpressions.Regex SummaryRx = new System.Text.RegularExpressions.Regex(@"^sum(Sum|Count|Avg|Min|Max)\(\[([^\[\]]+)\]\)$", System.Text.RegularExpressions.RegexOptions.IgnoreCase);
         private readonly XtraReport report;
         private readonly List<string> lines = new List<string>();
+        /// <summary>The designer's texts of labels with embedded fields ("[MENGE] [ME]"), filled anew for each row.</summary>
+        private readonly Dictionary<XRControl, string> templates = new Dictionary<XRControl, string>();
 
         public ReportDocument(XtraReport report) { this.report = report; }
 
@@ -50,7 +52,7 @@ namespace DevExpress.XtraReports.UI
                 {
                     foreach (var d in Bands<DetailBand>(r)) PrintBand(r, d, row, rows);
                     foreach (var sub in Bands<DetailReportBand>(r))
-                        PrintReport(sub, Rows(sub.DataSource ?? r.DataSource, sub.DataMember, row));
+                        if (sub.Visible) PrintReport(sub, Rows(sub.DataSource ?? r.DataSource, sub.DataMember, row));
                 }
                 return;
             }
@@ -130,15 +132,21 @@ namespace DevExpress.XtraReports.UI
                     : page.PageInfo == DevExpress.XtraPrinting.PageInfo.NumberOfTotal ? "1 / 1" : (object)page.StartPageNumber;
                 page.Text = Format(page.TextFormatString, v);
             }
+            string template;
+            if (!templates.TryGetValue(c, out template) && c is XRFieldEmbeddableControl && !string.IsNullOrEmpty(c.Text) && EmbeddedRx.IsMatch(c.Text)
+                && !c.ExpressionBindings.Cast<ExpressionBinding>().Any(b => b.PropertyName == "Text") && !c.DataBindings.Cast<XRBinding>().Any(b => b.PropertyName == "Text"))
+                templates[c] = template = c.Text;
+            if (template != null)
+                c.Text = EmbeddedRx.Replace(template, m => { var v = Field(m.Groups[1].Value, row, scope); return v != null ? Format(c.TextFormatString, v is DBNull ? "" : v) : m.Value; });
             foreach (var b in c.DataBindings)
             {
-                var v = FieldValue(row, b.DataMember);
+                var v = Lookup(row, b.DataMember);
                 Set(c, b.PropertyName, v, string.IsNullOrEmpty(b.FormatString) ? c.TextFormatString : b.FormatString);
             }
             foreach (var b in c.ExpressionBindings)
             {
                 object v;
-                if (Evaluate(c, b.Expression ?? "", row, scope, out v)) Set(c, b.PropertyName, v, c.TextFormatString);
+                if (Evaluate(c, b.PropertyName, b.Expression ?? "", row, scope, out v)) Set(c, b.PropertyName, v, c.TextFormatString);
             }
         }
 
@@ -174,94 +182,74 @@ namespace DevExpress.XtraReports.UI
             catch (FormatException) { return Convert.ToString(v); }
         }
 
-        /// <summary>Evaluates "[Field]", "?parameter", "[Parameters.name]", 'text' and numbers, joined by '+'
-        /// (texts are joined, numbers added), and summaries "sumSum([Field])" (also Count, Avg, Min, Max) over the
-        /// rows in scope. Other expressions are left to the designer's text.</summary>
-        private bool Evaluate(XRControl c, string expression, object row, List<object> scope, out object value)
+        /// <summary>Evaluates an expression binding (ReportExpression) for the row and the rows in scope; "?" is the
+        /// property's value. An expression it does not read leaves the designer's value.</summary>
+        private bool Evaluate(XRControl c, string property, string expression, object row, List<object> scope, out object value)
         {
-            value = null;
-            var m = SummaryRx.Match(expression.Trim());
-            if (m.Success)
-            {
-                var values = new List<decimal>();
-                foreach (var r in scope)
-                {
-                    var v = FieldValue(r, m.Groups[2].Value);
-                    decimal d;
-                    if (v != null && !(v is DBNull) && decimal.TryParse(Convert.ToString(v), out d)) values.Add(d);
-                }
-                switch (m.Groups[1].Value.ToLowerInvariant())
-                {
-                    case "count": value = scope.Count; break;
-                    case "sum": value = values.Sum(); break;
-                    case "avg": value = values.Count == 0 ? 0m : values.Average(); break;
-                    case "min": value = values.Count == 0 ? (object)null : values.Min(); break;
-                    case "max": value = values.Count == 0 ? (object)null : values.Max(); break;
-                }
-                var label = c as XRLabel;
-                if (label != null) label.Summary.Result = value;
-                return true;
-            }
-            var parts = SplitPlus(expression);
-            if (parts == null) return false;
-            object result = null;
-            foreach (var p in parts)
-            {
-                object v;
-                if (!Term(p.Trim(), row, out v)) return false;
-                if (result == null) { result = v; continue; }
-                if (v == null || v is DBNull) continue;
-                if (result is DBNull) { result = v; continue; }
-                if (IsNumber(result) && IsNumber(v)) result = Convert.ToDecimal(result) + Convert.ToDecimal(v);
-                else result = Convert.ToString(result) + Convert.ToString(v);
-            }
-            value = result;
+            object current = property == "Visible" ? (object)c.Visible : c.Text;
+            if (!ReportExpression.TryEvaluate(expression, name => Field(name, row, scope), ParameterValue, (fn, path) => Summary(fn, path, scope), current, out value)) return false;
+            var label = c as XRLabel;
+            if (label != null && SummaryRx.IsMatch(expression.Trim())) label.Summary.Result = value;
             return true;
         }
 
-        private static bool IsNumber(object v) { return v is int || v is long || v is short || v is decimal || v is double || v is float || v is byte; }
-
-        private static List<string> SplitPlus(string expression)
+        /// <summary>A field path of an expression: a parameter, the row count in scope, a calculated field or a data field.</summary>
+        private object Field(string name, object row, List<object> scope)
         {
-            var parts = new List<string>();
-            var current = new System.Text.StringBuilder();
-            bool quoted = false; int depth = 0;
-            foreach (var ch in expression)
-            {
-                if (ch == '\'') quoted = !quoted;
-                if (!quoted && ch == '[') depth++;
-                if (!quoted && ch == ']') depth--;
-                if (!quoted && depth == 0 && ch == '+') { parts.Add(current.ToString()); current.Clear(); continue; }
-                current.Append(ch);
-            }
-            parts.Add(current.ToString());
-            return quoted || depth != 0 ? null : parts;
+            if (name.StartsWith("Parameters.", StringComparison.OrdinalIgnoreCase)) return ParameterValue(name.Substring(11));
+            if (name.Equals("DataSource.RowCount", StringComparison.OrdinalIgnoreCase)) return scope.Count;
+            foreach (var f in report.CalculatedFields)
+                if (f.Name == name && f.Expression != null) { object v; return Evaluate(report, "Text", f.Expression, row, new List<object>(), out v) ? v : null; }
+            return Lookup(row, name);
         }
 
-        private bool Term(string term, object row, out object value)
+        private object Summary(string function, string path, List<object> scope)
         {
-            value = null;
-            decimal number;
-            if (term.Length >= 2 && term[0] == '\'' && term[term.Length - 1] == '\'' && term.IndexOf('\'', 1) == term.Length - 1) { value = term.Substring(1, term.Length - 2); return true; }
-            if (term.StartsWith("?")) { value = ParameterValue(term.Substring(1)); return true; }
-            var m = FieldRx.Match(term);
-            if (m.Success)
+            var values = new List<decimal>();
+            foreach (var r in scope)
             {
-                var name = m.Groups[1].Value;
-                if (name.StartsWith("Parameters.", StringComparison.OrdinalIgnoreCase)) { value = ParameterValue(name.Substring(11)); return true; }
-                foreach (var f in report.CalculatedFields)
-                    if (f.Name == name && f.Expression != null) { object v; if (Evaluate(report, f.Expression, row, new List<object>(), out v)) { value = v; return true; } return false; }
-                value = FieldValue(row, name);
-                return true;
+                var v = path == null ? null : Lookup(r, path);
+                decimal d;
+                if (v != null && !(v is DBNull) && decimal.TryParse(Convert.ToString(v), out d)) values.Add(d);
             }
-            if (decimal.TryParse(term, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, out number)) { value = number; return true; }
-            return false;
+            switch (function)
+            {
+                case "count": return scope.Count;
+                case "sum": return values.Sum();
+                case "avg": return values.Count == 0 ? 0m : values.Average();
+                case "min": return values.Count == 0 ? (object)null : values.Min();
+                default: return values.Count == 0 ? (object)null : values.Max();
+            }
         }
 
         private object ParameterValue(string name)
         {
             var p = report.Parameters[name];
             return p == null ? null : p.Value;
+        }
+
+        /// <summary>A field of the row, or "Query.Field": the row's own field when the row is of that query (or the
+        /// path names a relation), else the field of the first row of that query in the report's data source.</summary>
+        private object Lookup(object row, string name)
+        {
+            var dot = name == null ? -1 : name.IndexOf('.');
+            if (dot > 0)
+            {
+                var query = name.Substring(0, dot);
+                var view = row as System.Data.DataRowView;
+                var dataRow = view != null ? view.Row : row as System.Data.DataRow;
+                var field = name.Substring(dot + 1);
+                for (var r = dataRow; r != null; r = r.Table.ParentRelations.Count == 0 ? null : r.GetParentRow(r.Table.ParentRelations[0]))
+                    if (r.Table.TableName == query && r.Table.Columns.Contains(field)) return r[field];
+                if (dataRow == null || !dataRow.Table.ChildRelations.Contains(query) && !dataRow.Table.ParentRelations.Contains(query))
+                {
+                    var sql = report.DataSource as DevExpress.DataAccess.Sql.SqlDataSource;
+                    var ds = sql != null ? sql.Result : report.DataSource as System.Data.DataSet;
+                    var table = ds != null && ds.Tables.Contains(query) ? ds.Tables[query] : null;
+                    if (table != null && table.Columns.Contains(field)) return table.Rows.Count == 0 ? DBNull.Value : table.Rows[0][field];
+                }
+            }
+            return FieldValue(row, name);
         }
 
         /// <summary>The value of a field of a row (a DataRowView, DataRow or object), also "Relation.Field" paths.</summary>

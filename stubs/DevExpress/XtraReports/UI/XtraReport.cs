@@ -57,20 +57,28 @@ namespace DevExpress.XtraReports.UI
 
         private void Export(string path)
         {
+            using (var f = System.IO.File.Create(path)) Export(f);
+        }
+        /// <summary>The created document's lines (those its printing system holds, or a new document's).</summary>
+        private IList<string> Document()
+        {
             if (DocumentLines.Count == 0 && PrintingSystem.Lines.Count > 0) DocumentLines = new List<string>(PrintingSystem.Lines);
             if (DocumentLines.Count == 0) CreateDocument();
-            System.IO.File.WriteAllLines(path, DocumentLines);
+            return DocumentLines;
         }
         private void Export(System.IO.Stream stream)
         {
-            if (DocumentLines.Count == 0) CreateDocument();
             var w = new System.IO.StreamWriter(stream);
-            foreach (var l in DocumentLines) w.WriteLine(l);
+            foreach (var l in Document()) w.WriteLine(l);
             w.Flush();
         }
-        public void ExportToPdf(string path) { Export(path); }
-        public void ExportToPdf(System.IO.Stream stream) { Export(stream); }
-        public void ExportToPdf(string path, DevExpress.XtraPrinting.PdfExportOptions options) { Export(path); }
+        private void ExportPdf(System.IO.Stream stream, DevExpress.XtraPrinting.PdfExportOptions options)
+        {
+            DevExpress.XtraPrinting.Native.PdfLines.Write(Document(), stream, options == null ? null : options.DocumentOptions.Title);
+        }
+        public void ExportToPdf(string path) { ExportToPdf(path, null); }
+        public void ExportToPdf(System.IO.Stream stream) { ExportPdf(stream, null); }
+        public void ExportToPdf(string path, DevExpress.XtraPrinting.PdfExportOptions options) { using (var f = System.IO.File.Create(path)) ExportPdf(f, options); }
         public void ExportToDocx(string path) { Export(path); }
         public void ExportToDocx(System.IO.Stream stream) { Export(stream); }
         public void ExportToText(string path) { Export(path); }

@@ -229,17 +229,27 @@ namespace DevExpress.XtraGrid.Views.Base
             for (int r = 0; r < RowCount; r++) lines.Add(string.Join(separator, cols.Select(c => GetRowCellDisplayText(r, c))));
             return lines;
         }
-        // Exports write the view's text lines (the plain part: no file format is rendered).
-        void Export(string path, string separator) { System.IO.File.WriteAllLines(path, GetTextLines(separator)); }
-        public void ExportToHtml(string filePath) { Export(filePath, "\t"); }
-        public void ExportToMht(string filePath) { Export(filePath, "\t"); }
-        public void ExportToRtf(string filePath) { Export(filePath, "\t"); }
-        public void ExportToText(string filePath) { Export(filePath, "\t"); }
-        public void ExportToXls(string filePath) { Export(filePath, "\t"); }
-        public void ExportToXls(string filePath, DevExpress.XtraPrinting.XlsExportOptionsEx options) { Export(filePath, "\t"); }
-        public void ExportToXlsx(string filePath) { Export(filePath, "\t"); }
-        public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Export(filePath, "\t"); }
-        public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Export(filePath, options == null ? "," : options.Separator); }
+        /// <summary>The view's visible columns and rows, for the exports.</summary>
+        DevExpress.XtraPrinting.Native.TableExport Table()
+        {
+            var cols = VisibleColumns;
+            var values = new List<object[]>(); var texts = new List<string[]>();
+            for (int r = 0; r < RowCount; r++)
+            {
+                values.Add(cols.Select(c => GetRowCellValue(r, c)).ToArray());
+                texts.Add(cols.Select(c => GetRowCellDisplayText(r, c)).ToArray());
+            }
+            return new DevExpress.XtraPrinting.Native.TableExport(cols.Select(c => c.GetCaption()).ToArray(), values, texts);
+        }
+        public void ExportToHtml(string filePath) { Table().Html(filePath); }
+        public void ExportToMht(string filePath) { Table().Mht(filePath); }
+        public void ExportToRtf(string filePath) { Table().Rtf(filePath); }
+        public void ExportToText(string filePath) { Table().Text(filePath, "\t"); }
+        public void ExportToXls(string filePath) { ExportToXls(filePath, null); }
+        public void ExportToXls(string filePath, DevExpress.XtraPrinting.XlsExportOptionsEx options) { Table().Xls(filePath, options == null ? null : options.SheetName); }
+        public void ExportToXlsx(string filePath) { ExportToXlsx(filePath, null); }
+        public void ExportToXlsx(string filePath, DevExpress.XtraPrinting.XlsxExportOptionsEx options) { Table().Xlsx(filePath, options == null ? null : options.SheetName); }
+        public void ExportToCsv(string filePath, DevExpress.XtraPrinting.CsvExportOptionsEx options) { Table().Csv(filePath, options == null ? "," : options.Separator); }
         /// <summary>Writes a cell of a data row and raises CellValueChanged; other handles (e.g. the auto filter row) are ignored.</summary>
         public void SetRowCellValue(int rowHandle, string fieldName, object value) { SetRowCellValue(rowHandle, Columns.FirstOrDefault(c => c.FieldName == fieldName) ?? new GridColumn { FieldName = fieldName }, value); }
         public void SetRowCellValue(int rowHandle, GridColumn column, object value)
