@@ -28,10 +28,8 @@ Public Class ObtaTroTests
         Dim file As String = Path.GetTempFileName()
         Try
             rep.ExportToPdf(file)
-            Dim lines As String() = IO.File.ReadAllLines(file)
-            Assert.Contains("HOLZART" & vbTab & "STUCK", lines)
-            Assert.Contains("Fichte" & vbTab & "12", lines)
-            Assert.Contains("Buche" & vbTab & "3", lines)
+            Dim text As String = SettingsJobsTests.PdfText(IO.File.ReadAllBytes(file))
+            Assert.Contains("HOLZART STUCK Fichte 12 Buche 3", text)
         Finally
             IO.File.Delete(file)
         End Try

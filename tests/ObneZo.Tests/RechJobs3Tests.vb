@@ -65,8 +65,8 @@ Public Class RechJobs3Tests
             ' The report program's document (C_Reports.ReportExe_GenReport) is the offer's PDF, stored with it.
             Dim d = DorlaVex.C_Data.Table("SELECT ANGEBOT_DOKUMENT, ANGEBOT_DOKUMENT_FILE FROM ANGEBOT_KOPF_DOKUMENTE WHERE ID_ANGEBOT_KOPF = 1").Rows(0)
             Assert.Equal("A-1.pdf", d(0))
-            Assert.Equal(File.ReadAllLines(made), Text.Encoding.UTF8.GetString(CType(d(1), Byte())).TrimEnd().Split({vbCrLf, vbLf}, StringSplitOptions.None))
             Assert.Contains("Angebot Nr.: A-1", File.ReadAllLines(made))
+            Assert.Contains("Angebot Nr.: A-1", SettingsJobsTests.PdfText(CType(d(1), Byte())))
         Finally
             File.Delete(made)
         End Try

@@ -251,7 +251,7 @@ Public Class RechJobsTests
         Assert.Equal("1|Falsche Menge", k("ID_USERS_STORNO").ToString & "|" & k("BEMERKUNG_STORNO").ToString)
         Dim doc = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT, RECH_STORNO_DOKUMENT, RECH_STORNO_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
         Assert.Equal("RE-1_300.pdf|RE-1_300.pdf", doc("RECH_DOKUMENT").ToString & "|" & doc("RECH_STORNO_DOKUMENT").ToString)
-        Dim storno = Text.Encoding.UTF8.GetString(CType(doc("RECH_STORNO_DOKUMENT_FILE"), Byte()))
+        Dim storno = SettingsJobsTests.PdfText(CType(doc("RECH_STORNO_DOKUMENT_FILE"), Byte()))
         Assert.Contains("Rechnung Nr.", storno) ' the stored print of the invoice, as cancelled
         Assert.Contains("02.03.2026", storno)
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB").Rows.Count)

@@ -248,10 +248,10 @@ Public Class SettingsJobsTests
         Assert.Contains("Müller", PdfText(File.ReadAllBytes(exported(".pdf"))))
     End Sub
 
-    ''' <summary>The text of a PDF file's pages, as a PDF reader finds it.</summary>
+    ''' <summary>The words of a PDF file's pages, as a PDF reader finds them, joined by spaces.</summary>
     Friend Shared Function PdfText(pdf As Byte()) As String
         Using d = UglyToad.PdfPig.PdfDocument.Open(pdf)
-            Return String.Join(vbLf, d.GetPages().Select(Function(p) p.Text))
+            Return String.Join(" ", d.GetPages().SelectMany(Function(p) p.GetWords()).Select(Function(w) w.Text))
         End Using
     End Function
 
