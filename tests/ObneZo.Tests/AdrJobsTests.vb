@@ -72,15 +72,23 @@ Public Class AdrJobsTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG) VALUES (N'WB', N'Waldbesitzer')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, VORNAME, NAME, ORT, EMAIL, GUID) VALUES (N'HUBER', N'Anna', N'Huber', N'Freiburg', N'huber@wald.de', '" & guid & "')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        ' Outlook's contacts are kept in its folder.
+        Dim store = Path.Combine(_dir, "outlook")
+        Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", store)
         Dim contacts = Folder(Outlook.OlDefaultFolders.olFolderContacts).Items
         Dim mine = Function() contacts.Cast(Of Object).OfType(Of Outlook.ContactItem).Where(Function(k) k.CustomerID = guid).ToList()
 
         ' As the main window's ribbon item starts it for the selected addresses.
-        Using f As New DevExpress.XtraEditors.XtraForm()
-            Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
-            DorlaVex.C_Data.ExecuteSQL("UPDATE ADR SET ORT = N'Basel' WHERE ID = 1")
-            Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
-        End Using
+        Try
+            Using f As New DevExpress.XtraEditors.XtraForm()
+                Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
+                DorlaVex.C_Data.ExecuteSQL("UPDATE ADR SET ORT = N'Basel' WHERE ID = 1")
+                Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, "1"))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", Nothing)
+        End Try
+        Assert.Contains("Basel", File.ReadAllText(Directory.GetFiles(Path.Combine(store, "Contacts"), "*.vcf").Single()))
 
         Assert.Single(mine())
         Dim c As Outlook.ContactItem = mine()(0)
