@@ -234,6 +234,9 @@ Public Class SettingsJobs5Tests
         Assert.Empty(failures)
         Assert.Empty(failure)
         Assert.Contains("Sägewerk Moser", shown)
+        ' The page header's print date and the footer's page number, filled.
+        Assert.Contains(Date.Today.ToShortDateString(), shown)
+        Assert.Matches("(Seite|Page) 1 (von|of) 1", shown)
     End Sub
 
 End Class
