@@ -239,6 +239,7 @@ Public Class SettingsJobsTests
             Assert.Contains(If(ext = ".mht", "MIME-Version", "Müller"), File.ReadAllText(exported(ext)))
         Next
         Assert.StartsWith("{\rtf", File.ReadAllText(exported(".rtf")))
+        Assert.Equal(New Byte() {&HD0, &HCF, &H11, &HE0}, File.ReadAllBytes(exported(".xls")).Take(4).ToArray()) ' a compound file, as XLS is
         ' The workbook's cells and the PDF's page text read back.
         Using x = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(exported(".xlsx"), False)
             Dim cells = x.WorkbookPart.WorksheetParts.Single().Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)().Select(Function(c) c.InnerText).ToList()

@@ -68,22 +68,16 @@ namespace DevExpress.XtraPrinting.Native
             using (var f = File.Create(path)) Write(lines, f, title);
         }
 
-        /// <summary>Reads the font files of the machine: every family asked for is drawn in one sans family.</summary>
+        /// <summary>Reads the font file of the machine: every family asked for is drawn in the one sans font.</summary>
         class FileFontResolver : IFontResolver
         {
             internal const string Family = "Arial";
-            public FontResolverInfo ResolveTypeface(string familyName, bool isBold, bool isItalic)
-            {
-                return new FontResolverInfo(isBold ? "bold" : "regular");
-            }
+            public FontResolverInfo ResolveTypeface(string familyName, bool isBold, bool isItalic) { return new FontResolverInfo("sans"); }
             public byte[] GetFont(string faceName)
             {
-                var bold = faceName == "bold";
-                var windows = Environment.GetFolderPath(Environment.SpecialFolder.Fonts);
-                foreach (var f in new[] { "/usr/share/fonts/truetype/dejavu/" + (bold ? "DejaVuSans-Bold.ttf" : "DejaVuSans.ttf"),
-                                          Path.Combine(windows ?? "", bold ? "arialbd.ttf" : "arial.ttf") })
+                foreach (var f in new[] { "/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf", Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) ?? "", "arial.ttf") })
                     if (File.Exists(f)) return File.ReadAllBytes(f);
-                throw new FileNotFoundException("No font for PDF export: install fonts-dejavu-core.");
+                throw new FileNotFoundException("No font for the PDF export: install fonts-dejavu-core.");
             }
         }
     }
