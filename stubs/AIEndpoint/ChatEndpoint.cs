@@ -1,6 +1,6 @@
 // Stand-in for the AI chat services that the setting AI_ENDPOINT names (chat completions at
 // v1/chat/completions, messages at v1/messages). No model runs here: the endpoint listens on
-// 127.0.0.1 on a free port and answers each request from what it holds, in the wire format of its path. When the request offers tools and the last
+// 127.0.0.1 (a free port, or the one given to its start) and answers each request from what it holds, in the wire format of its path. When the request offers tools and the last
 // user message names one of them, it answers with a call of that tool (arguments: the JSON object
 // that follows the name in the message, else {}); after tool results it answers with them; otherwise
 // it answers with a summary of the last user message. A request without its key (Bearer / x-api-key) gets 401.
@@ -9,7 +9,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using System.Net;
-using System.Net.Sockets;
 using System.Text;
 using System.Threading;
 using Newtonsoft.Json;
@@ -20,7 +19,6 @@ namespace AIEndpoint
     public sealed class ChatEndpoint : IDisposable
     {
         private readonly HttpListener _listener = new HttpListener();
-        private readonly Thread _thread;
         private int _callNr;
 
         /// <summary>The address to put into AI_ENDPOINT, e.g. http://127.0.0.1:41234/.</summary>
@@ -29,29 +27,24 @@ namespace AIEndpoint
         /// <summary>The number of chat requests answered so far.</summary>
         public int Requests;
 
-        public ChatEndpoint()
-        {
-            var probe = new TcpListener(IPAddress.Loopback, 0);
-            probe.Start();
-            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
-            probe.Stop();
-            Url = "http://127.0.0.1:" + port + "/";
-            _listener.Prefixes.Add(Url);
-            _listener.Start();
-            _thread = new Thread(Serve) { IsBackground = true, Name = "AIEndpoint" };
-            _thread.Start();
-        }
+        public ChatEndpoint() : this(0) { }
 
-        private void Serve()
+        /// <summary>Serves on 127.0.0.1 at the port given (0: a free one).</summary>
+        public ChatEndpoint(int port)
         {
-            while (_listener.IsListening)
+            Url = "http://127.0.0.1:" + LocalHost.Port(port) + "/";
+            LocalHost.Serve(_listener, Url, ctx =>
             {
-                HttpListenerContext ctx;
-                try { ctx = _listener.GetContext(); }
-                catch (Exception) { return; }
                 try { Answer(ctx); }
                 catch (Exception ex) { Write(ctx.Response, 500, Error(true, ex.Message, "server_error")); }
-            }
+            });
+        }
+
+        /// <summary>The start a user runs: <c>mono AIEndpoint.exe [PORT]</c>; prints the address for AI_ENDPOINT.</summary>
+        public static void Main(string[] args)
+        {
+            var endpoint = new ChatEndpoint(LocalHost.PortArgument(args));
+            LocalHost.RunUntilStopped(endpoint.Url);
         }
 
         private void Answer(HttpListenerContext ctx)
@@ -70,8 +63,7 @@ namespace AIEndpoint
                 Write(ctx.Response, 401, Error(chat, "No API key provided.", "authentication_error", "invalid_api_key"));
                 return;
             }
-            string body;
-            using (var r = new StreamReader(req.InputStream, Encoding.UTF8)) body = r.ReadToEnd();
+            string body = LocalHost.Body(req);
             JObject request = JObject.Parse(body);
             Interlocked.Increment(ref Requests);
             Write(ctx.Response, 200, chat ? CompleteChat(request, body.Length) : CompleteMessages(request, body.Length));
@@ -216,12 +208,7 @@ namespace AIEndpoint
 
         private static void Write(HttpListenerResponse response, int status, JObject json)
         {
-            byte[] bytes = Encoding.UTF8.GetBytes(json.ToString(Formatting.None));
-            response.StatusCode = status;
-            response.ContentType = "application/json";
-            response.ContentLength64 = bytes.Length;
-            response.OutputStream.Write(bytes, 0, bytes.Length);
-            response.OutputStream.Close();
+            LocalHost.Write(response, status, "application/json", json.ToString(Formatting.None));
         }
 
         public void Dispose()

@@ -211,50 +211,19 @@ Public Class FbwJobsTests
 End Class
 
 ''' <summary>Issue 25 in the main window (behind the licence check): the care measures' node lists a measure (P3); EUDR
-''' statements of the EUDR node submitted to the program's web API, here a receiver on this machine at the address of
-''' the option OBNEZO_WEBAPI_URL (P10).</summary>
+''' statements of the EUDR node submitted to the program's web API, here its stand-in (stubs/ObneZoWebApi) at the address
+''' of the option OBNEZO_WEBAPI_URL (P10).</summary>
 Public Class FbwJobsMainWindowTests
     Inherits MainWindowTest
 
-    Private ReadOnly _api As New Net.HttpListener
-    Private ReadOnly _received As New List(Of String)
-    Private ReadOnly _url As String
+    Private ReadOnly _api As New ObneZoWebApi.WebApi()
 
     Public Sub New()
         MyBase.New("fbw-jobs-main-")
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        _url = "http://127.0.0.1:" & port & "/"
-        _api.Prefixes.Add(_url)
-        _api.Start()
-        ' The web API: a login gives a token, a submitted statement its UUID (as the service's callers read them).
-        Dim serve As New Threading.Thread(Sub()
-                                              While _api.IsListening
-                                                  Dim c As Net.HttpListenerContext
-                                                  Try
-                                                      c = _api.GetContext()
-                                                  Catch
-                                                      Exit While
-                                                  End Try
-                                                  Dim body = New IO.StreamReader(c.Request.InputStream).ReadToEnd()
-                                                  SyncLock _received
-                                                      _received.Add(c.Request.Url.AbsolutePath & " " & body)
-                                                  End SyncLock
-                                                  Dim answer = If(c.Request.Url.AbsolutePath.EndsWith("/api/Service/Login"), "{""token"":""t-1""}",
-                                                                  "{""Success"":true,""Data"":{""uuid"":""" & Guid.NewGuid().ToString() & """}}")
-                                                  Dim b = Text.Encoding.UTF8.GetBytes(answer)
-                                                  c.Response.ContentType = "application/json"
-                                                  c.Response.OutputStream.Write(b, 0, b.Length)
-                                                  c.Response.Close()
-                                              End While
-                                          End Sub) With {.IsBackground = True}
-        serve.Start()
     End Sub
 
     Public Overrides Sub Dispose()
-        _api.Stop()
+        _api.Dispose()
         MyBase.Dispose()
     End Sub
 
@@ -278,7 +247,7 @@ Public Class FbwJobsMainWindowTests
 
     ''' <summary>The web API's settings, an address with its EUDR service account and its statement EUDR-2026-1.</summary>
     Private Sub EudrStatement()
-        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_URL", _url)
+        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_URL", _api.Url)
         LanviVo.C_Optionen.SetText("EUDR_URL", "https://eudr.invalid/tracesnt")
         LanviVo.C_Optionen.SetText("EUDR_CLIENT_ID", "eudr-test")
         LanviVo.C_Optionen.SetText("EUDR_SERVICE_VERSION", "1.4")
@@ -312,14 +281,14 @@ Public Class FbwJobsMainWindowTests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Dim shown = Messages()
         Assert.Contains("IN-G1-20", shown)
-        Dim sent = _received.Single(Function(r) r.StartsWith("/api/EudrService/eudrSubmitDds "))
+        Dim kept = _api.Statements.Single()
+        Dim sent = kept.Request.ToString(Newtonsoft.Json.Formatting.None)
         For Each part In {"""Username"":""fbg-nord""", """AuthKey"":""geheim""", """internalReferenceNumber"":""EUDR-2026-1""", """hsHeading"":""4403""",
                           """scientificName"":""Picea abies""", """name"":""Waldbauer""", """countryOfActivity"":""DE"""}
             Assert.Contains(part, sent)
         Next
         Assert.Matches("""geometryGeojson"":""[^""]+""", sent)
-        Dim uuid = DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0).ToString
-        Assert.True(Guid.TryParse(uuid, Nothing), shown)
+        Assert.Equal(kept.Uuid, DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0).ToString)
     End Sub
 
     <Fact>
@@ -328,7 +297,7 @@ Public Class FbwJobsMainWindowTests
         Dim failures = Submit()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("FE-SE-01", Messages())
-        Assert.Empty(_received)
+        Assert.Empty(_api.Statements)
         Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 

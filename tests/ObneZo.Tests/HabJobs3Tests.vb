@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Xml.Linq
 Imports System.Windows.Forms
 Imports Xunit
 Imports ObneZo.Tests.HabJobsTests
@@ -141,45 +138,10 @@ Public Class HabJobs3Tests
 
     <Fact>
     Public Sub SerialChange_SyncNL_TheTickedNoticeSynced_ThePilesIdsWrittenBack()
-        ' A receiver on this machine: it keeps the notices sent and numbers them and their piles in the order received.
-        Dim port As Integer = BraleRelTests.ServicePort()
-        Dim url As String = "http://127.0.0.1:" & port & "/WfpNetService/"
-        Dim sent As New List(Of XElement)
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, TEXT_VALUE) VALUES (N'NETLOGISTIK_SERVICE_STRING', @p0)", {DorlaVex.C_Data.ParBindNVarCh("p0", 255, url)})
-        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET NL_BENUTZERNAME = N'forst', NL_PASSWORT = N'geheim', NL_WEBFIRMA_ID = N'7' WHERE ID = 1")
-        Using host As New HttpListener()
-            host.Prefixes.Add(url)
-            host.Start()
-            Dim serve As Action = Nothing
-            serve = Sub() host.GetContextAsync().ContinueWith(
-                Sub(t)
-                    If t.IsFaulted Then Exit Sub
-                    Dim ctx As HttpListenerContext = t.Result
-                    serve()
-                    Dim op As String = ctx.Request.Headers("SOAPAction").Trim(""""c).Split("/"c).Last()
-                    Dim request As XElement
-                    Using r As New StreamReader(ctx.Request.InputStream)
-                        request = XDocument.Parse(r.ReadToEnd()).Descendants(XName.Get(op, "http://tempuri.org/")).Single()
-                    End Using
-                    Dim result As String = ""
-                    SyncLock sent
-                        If op = "GetFertigmeldung" Then
-                            sent.AddRange(XDocument.Parse(request.Elements().Last().Value).Root.Elements("FERTIGMELDUNG"))
-                        ElseIf op = "SelectSQL" Then
-                            Dim sql As String = request.Elements().First().Value
-                            Dim found = If(sql.Contains("FROM FERTIGMELDUNG"), sent.Select(Function(x) x.Element("GUID_FERTIG").Value),
-                                           sent.SelectMany(Function(x) x.Elements("POLTER")).Select(Function(x) x.Element("GUID_POLTER").Value)).ToList()
-                            result = String.Concat(found.Select(Function(g, i) If(sql.Contains("'" & g & "'"), "<T xmlns=""""><ID>" & (i + 1) & "</ID><GUID>" & g & "</GUID></T>", "")))
-                        End If
-                    End SyncLock
-                    Dim reply As Byte() = Encoding.UTF8.GetBytes(
-                        "<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body><" & op & "Response xmlns=""http://tempuri.org/""><" & op & "Result>" &
-                        If(op = "SelectSQL", result, "") & "</" & op & "Result></" & op & "Response></s:Body></s:Envelope>")
-                    ctx.Response.ContentType = "text/xml; charset=utf-8"
-                    ctx.Response.OutputStream.Write(reply, 0, reply.Length)
-                    ctx.Response.Close()
-                End Sub)
-            serve()
+        ' The stand-in logistics service, at the address of the option; the user's login of firm 7 from its firms.csv.
+        Using service As New NetLogistik.Service()
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, TEXT_VALUE) VALUES (N'NETLOGISTIK_SERVICE_STRING', @p0)", {DorlaVex.C_Data.ParBindNVarCh("p0", 255, service.Url)})
+            DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET NL_BENUTZERNAME = N'forst', NL_PASSWORT = N'geheim', NL_WEBFIRMA_ID = N'7' WHERE ID = 1")
             ' Notice 1's entry lies on pile 2, which has a position; notices 2 and 3 have no pile: refused.
             Dim failure = OnSerialChange(Sub(f)
                                              For Each q In {"INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (9.5 48.4)')",
@@ -192,11 +154,10 @@ Public Class HabJobs3Tests
                                              Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSyncNL").PerformClick()
                                          End Sub)
             If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-            host.Stop()
+            ' Notice 1 synced (IN-GL-49), notices 2 and 3 refused (FE-BM-04); the service keeps notice 1 and its pile.
+            Assert.Equal("IN-GL-49 FE-BM-04 FE-BM-04", String.Join(" ", System.Text.RegularExpressions.Regex.Matches(Messages(), "meldung +(\S+)").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value)))
+            Assert.Equal("1 P-1 9.5 48.4", String.Join(" ", service.Select("SELECT ID_FERTIGMELDUNG, POLTERNR, POSX, POSY FROM POLTER").Rows.Cast(Of DataRow).Single().ItemArray))
         End Using
-        ' Notice 1 synced (IN-GL-49), notices 2 and 3 refused (FE-BM-04).
-        Assert.Equal("IN-GL-49 FE-BM-04 FE-BM-04", String.Join(" ", System.Text.RegularExpressions.Regex.Matches(Messages(), "meldung +(\S+)").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value)))
-        Assert.Equal("P-1 9.5 48.4", String.Join(" ", {"POLTERNR", "POSX", "POSY"}.Select(Function(n) sent.Single().Element("POLTER").Element(n).Value)))
         Assert.Equal("1 2 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT BM_KOPF_ID, POLTER_ID, NL_FERTIGMELDUNG_ID, NL_POLTER_ID FROM NL_BEREITSTELLUNG_POLTER WHERE DATUM_SYNC IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 

@@ -1,10 +1,13 @@
 Imports System.IO
+Imports System.Net
+Imports System.Security.Cryptography.X509Certificates
 Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
 ''' Issue 25, the imports, further: a file the test writes into the import folder is read in from its node of the main window
-''' with Einlesen, as the main window does. Behind the licence check.
+''' with Einlesen, as the main window does; a cadastral query answered by the stand-in cadastral service (stubs/BEVService).
+''' Behind the licence check.
 ''' </summary>
 Public Class ImportJobs3Tests
     Inherits MainWindowTest
@@ -96,5 +99,99 @@ Public Class ImportJobs3Tests
         Assert.Equal("1:F-9", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, NAME FROM HAB_KOPF").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString)))
         Assert.Equal("1:1:2|2:1:2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_HAB_KOPF, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & r(1).ToString & ":" & CInt(r(2)).ToString)))
     End Sub
+
+    <Fact>
+    Public Sub BEV_ABFRAGEN_AQueryOfAPoint_StoresAndListsTheParcelTheServiceFindsThere()
+        ' The user's certificate (its file and password, as the user form keeps them) and the service's own, made here; the
+        ' service's parcels.csv holds parcel 412/3, a 100 m square in UTM 32N around 48.2° N 11.5° E.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        Dim password As String = "Zert-" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim certFile As String = Path.Combine(_dir, "bev.pfx")
+        File.WriteAllBytes(certFile, SelfSigned("Forst Test", password))
+        Dim userCert As New X509Certificate2(certFile, password)
+        Dim validation = ServicePointManager.ServerCertificateValidationCallback
+        Dim dpapi As Boolean = LanviVo.C_SharedData.DPAPIEnabled, master As String = LanviVo.C_SharedData.DPAPIMasterPassword
+        Dim detail As DataTable = Nothing, refused As String = ""
+        Using service As New BEVService.Service(0, New X509Certificate2(SelfSigned("127.0.0.1", "s"), "s"))
+            ServicePointManager.ServerCertificateValidationCallback = Function(s, c, ch, e) c IsNot Nothing AndAlso c.GetCertHashString() = service.Certificate.GetCertHashString()
+            LanviVo.C_Optionen.SetText("BEV_SERVICE", service.Url)
+            ' Passwords kept with a master password (C_Password's DPAPI mode, as the start's check sets it): the forms' legacy
+            ' key literals are placeholders longer than c_cryption's key and vector.
+            LanviVo.C_SharedData.DPAPIEnabled = True
+            LanviVo.C_SharedData.DPAPIMasterPassword = "Master-" & password
+            Try
+                Dim failure = HabJobsTests.InMain(Of Global.ObneZo.F_BEVSchnitstelle)(
+                    Sub(main)
+                        Dim m As Form = main
+                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "BEV_ABFRAGEN", False)
+                    End Sub,
+                    Sub(f)
+                        LogistikJobsTests.Click(f, "bbiNeu")
+                        HabJobsTests.Field(Of ObraBex.ucText)(f, "uctGeoPositionLat").Value = "48.2"
+                        HabJobsTests.Field(Of ObraBex.ucText)(f, "uctGeoPositionLong").Value = "11.5"
+                        HabJobsTests.Field(Of ObraBex.ucNumber)(f, "ucnRadius").Value = "50"
+                        HabJobsTests.Field(Of ObraBex.ucRTF)(f, "ucrBemerkung").Value = "Waldstück am Bach"
+                        LogistikJobsTests.Click(f, "bbiSpeichern")
+                        ' No certificate given yet: refused (FE-GL-10).
+                        LogistikJobsTests.Click(f, "bbiAbfragen")
+                        refused = Messages()
+                        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET BEV_CERTIFIC_PATH = @P, BEV_PASSWORD = @W WHERE ID = 1",
+                                                   {DorlaVex.C_Data.ParBindNVarCh("P", 500, certFile), DorlaVex.C_Data.ParBindNVarCh("W", 255, LanreTo.C_Password.PasswordEncryptSet(password))})
+                        ' The price and preview shown, the order placed (Bestellen).
+                        Dim t As New Timer With {.Interval = 200}
+                        AddHandler t.Tick, Sub()
+                                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_BEVService)().FirstOrDefault(Function(o) o.Visible AndAlso o.Modal)
+                                               If d Is Nothing Then Exit Sub
+                                               t.Stop()
+                                               LogistikJobsTests.Click(d, "bbiBestellen")
+                                               If Not d.IsDisposed AndAlso d.Visible Then d.Close()
+                                           End Sub
+                        t.Start()
+                        Try
+                            LogistikJobsTests.Click(f, "bbiAbfragen")
+                        Finally
+                            t.Dispose()
+                        End Try
+                        detail = CType(HabJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcDetail").DataSource, DataTable)
+                    End Sub)
+                If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+            Finally
+                ServicePointManager.ServerCertificateValidationCallback = validation
+                LanviVo.C_SharedData.DPAPIEnabled = dpapi
+                LanviVo.C_SharedData.DPAPIMasterPassword = master
+                ' The service's client puts the user's certificate into the user's store: taken out again.
+                Using store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+                    store.Open(OpenFlags.ReadWrite)
+                    store.RemoveRange(store.Certificates.Find(X509FindType.FindByThumbprint, userCert.Thumbprint, False))
+                End Using
+            End Try
+            Assert.Contains("FE-GL-10", refused)
+            Assert.Equal("", Messages())
+            ' Every call came with the user's certificate.
+            Assert.Equal({"CN=Forst Test"}, service.ClientCertificates.Distinct().ToArray())
+        End Using
+        ' The header: queried, its price the service's for the two products, the answer's files and preview kept; its parcel listed.
+        Dim k = DorlaVex.C_Data.Table("SELECT PREIS, GRUNDSTUECKE, DATUM_ABFRAGE, BEV_FILES, BEV_IMAGE FROM BEV_ABFRAGEN_KOPF").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(42.5D, CDec(k("PREIS")))
+        Assert.Equal(1, CInt(k("GRUNDSTUECKE")))
+        Assert.False(IsDBNull(k("DATUM_ABFRAGE")) OrElse IsDBNull(k("BEV_FILES")) OrElse IsDBNull(k("BEV_IMAGE")))
+        Dim row = detail.Rows.Cast(Of DataRow).Single()
+        Assert.Equal("61027 88 412/3 Gruber 1 1.0000 ha W (WF)", String.Join(" ", {"KATASTRALGEMEINDE", "EINLAGEZAHL", "GRUNDST_NR", "NACHNAME", "FLAECHE", "NUTZUNG"}.Select(
+                     Function(c) If(c = "FLAECHE", CDec(row(c)).ToString("0.##", Globalization.CultureInfo.InvariantCulture), row(c).ToString))))
+        ' Its outline, brought to the standard SRID, lies around the point.
+        Dim geo As String = DorlaVex.C_Data.Table("SELECT GP.GEO.STAsText() FROM BEV_ABFRAGEN A JOIN GEO_POSITION GP ON GP.ID = A.ID_GEO_POSITION").Rows(0)(0).ToString
+        Assert.StartsWith("POLYGON((11.4993", geo)
+    End Sub
+
+    ''' <summary>A self-signed certificate with its key, as a PKCS#12 file's bytes under pPassword.</summary>
+    Private Shared Function SelfSigned(ByVal pName As String, ByVal pPassword As String) As Byte()
+        Dim key As New System.Security.Cryptography.RSACryptoServiceProvider(2048)
+        Dim b As New Mono.Security.X509.X509CertificateBuilder(3) With {.SerialNumber = Guid.NewGuid().ToByteArray(), .IssuerName = "CN=" & pName,
+            .SubjectName = "CN=" & pName, .NotBefore = Date.Now.AddDays(-1), .NotAfter = Date.Now.AddDays(1), .SubjectPublicKey = key, .Hash = "SHA256"}
+        Dim p12 As New Mono.Security.X509.PKCS12() With {.Password = pPassword}
+        p12.AddCertificate(New Mono.Security.X509.X509Certificate(b.Sign(key)))
+        p12.AddPkcs8ShroudedKeyBag(key)
+        Return p12.GetBytes()
+    End Function
 
 End Class
