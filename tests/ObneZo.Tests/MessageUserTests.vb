@@ -167,6 +167,32 @@ Public Class MessageUserTests
         Assert.False(CBool(acl("SCHREIBEN_0")))
     End Sub
 
+    <Fact>
+    Public Sub User_LogisticsSync_SendsTheAddressesToTheFirmOfTheLogin_AWrongLoginRefused()
+        ' The stand-in logistics service (stubs/NetLogistik) at the option's address; user 1's login of firm 7 (its firms.csv).
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does (the node's list generator)
+        Using service As New NetLogistik.Service()
+            LanviVo.C_Optionen.SetText("NETLOGISTIK_SERVICE_STRING", service.Url)
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NUMMER, NAME, ORT) VALUES (N'SW', N'4711', N'Sägewerk Ost', N'Passau')")
+            Dim sync = Sub(pPassword As String)
+                           DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET NL_BENUTZERNAME = N'forst', NL_PASSWORT = @P, NL_WEBFIRMA_ID = N'7' WHERE ID = 1", {DorlaVex.C_Data.ParBindNVarCh("P", 50, pPassword)})
+                           OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "PERSRECHTE", 1, False),
+                               Sub(f, m)
+                                   m("xtcBenutzer").SelectedTabPage = m("xtpNetLogistik") ' the user's click on the tab
+                                   m("uccNL_Adressen").ValueChecked = True
+                                   DirectCast(m("sbNL_Sync"), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                               End Sub)
+                       End Sub
+            Dim log As String = IO.Path.Combine(_dir, "messages.log")
+            sync("falsch")
+            Dim refused As String = IO.File.ReadAllText(log)
+            Assert.Contains("Fehlermeldung   IN-GL-49", refused)
+            sync("geheim")
+            Assert.DoesNotContain("Fehlermeldung", IO.File.ReadAllText(log).Substring(refused.Length))
+            Assert.Equal("4711 Sägewerk Ost Passau 7", String.Join(" ", service.Select("SELECT NUMMER, NAME, ORT, ID_WEBFIRMA FROM ADR").Rows.Cast(Of System.Data.DataRow)().Single().ItemArray))
+        End Using
+    End Sub
+
     Private Shared Function FindNode(nodes As DevExpress.XtraTreeList.Nodes.TreeListNodes, tag As String) As DevExpress.XtraTreeList.Nodes.TreeListNode
         For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In nodes
             If CStr(n.Tag) = tag Then Return n
