@@ -112,6 +112,7 @@ namespace DevExpress.XtraGrid
         {
             base.OnPaint(e);
             var view = View;
+            if (view is DevExpress.XtraGrid.Views.Tile.TileView tiles && tiles.IsKanban) { tiles.DrawKanban(e.Graphics); return; }
             if (view == null) return;
             var g = e.Graphics;
             var cols = view.VisibleColumns;

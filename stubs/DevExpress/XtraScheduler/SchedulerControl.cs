@@ -19,7 +19,9 @@ namespace DevExpress.XtraScheduler
         public void EndInit() { }
         public SchedulerStorage DataStorage { get { return storage; } set { if (storage != null) storage.DataRefreshed -= OnRefreshed; storage = value; if (storage != null) storage.DataRefreshed += OnRefreshed; RefreshData(); } }
         public SchedulerStorage Storage { get { return storage; } set { DataStorage = value; } }
-        public DateTime Start { get { return start; } set { start = value.Date; RefreshData(); } }
+        public DateTime Start { get { return start; } set { start = value.Date; RefreshData(); StartChanged?.Invoke(this, EventArgs.Empty); } }
+        /// <summary>Raised when Start is set (a date navigator of the scheduler shows it).</summary>
+        internal event EventHandler StartChanged;
         public SchedulerViewType ActiveViewType { get; set; } = SchedulerViewType.Day;
         public SchedulerGroupType GroupType { get; set; }
         public object MenuManager { get; set; }

@@ -6,7 +6,9 @@ namespace DevExpress.XtraBars.Docking2010.Views
     {
         public System.Windows.Forms.Control Control { get; set; }
         public System.Windows.Forms.Form Form => Control as System.Windows.Forms.Form;
-        public string Caption { get; set; }
+        string caption;
+        /// <summary>The caption; the header of the document's container shows a new one at once.</summary>
+        public string Caption { get { return caption; } set { caption = value; Control?.Parent?.Invalidate(); } }
         public string ControlName { get; set; }
         public object Tag { get; set; }
         public string Header { get; set; }

@@ -1,12 +1,14 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Tile.TileView.
 using System;
 using System.Collections.Generic;
+using System.Linq;
 using DevExpress.Utils;
 using DevExpress.XtraEditors.TableLayout;
 
 namespace DevExpress.XtraGrid.Views.Tile
 {
-    /// <summary>A view that shows each row as a tile of its template; the stand-in grid shows the rows as lines. A click on
+    /// <summary>A view that shows each row as a tile of its template; the stand-in grid shows the rows as lines, in the kanban
+    /// layout as tiles in a column for each kanban group. A click on
     /// a row raises ItemClick (ItemDoubleClick, ItemRightClick) with the tile of the focused row.</summary>
     public class TileView : DevExpress.XtraGrid.Views.Base.ColumnView
     {
@@ -48,11 +50,90 @@ namespace DevExpress.XtraGrid.Views.Tile
         public object HtmlImages { get; set; }
         /// <summary>The HTML template of the tiles (kept; the stand-in grid shows the rows as lines).</summary>
         public DevExpress.Utils.Html.HtmlTemplate TileHtmlTemplate { get; } = new DevExpress.Utils.Html.HtmlTemplate();
-        /// <summary>The row at a point, as a tile hit (the tile's element bounds are not laid out by the stand-in).</summary>
+        /// <summary>The row at a point, as a tile hit (the tile's element bounds are not laid out by the stand-in); on a kanban
+        /// board also the day column (group) at the point and whether it is its caption.</summary>
         public new ViewInfo.TileViewHitInfo CalcHitInfo(System.Drawing.Point pt)
         {
+            if (IsKanban)
+            {
+                var k = new ViewInfo.TileViewHitInfo { HitPoint = pt, RowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle };
+                for (int i = 0; i < OptionsKanban.Groups.Count; i++)
+                {
+                    var column = GroupBounds(i);
+                    if (!column.Contains(pt)) continue;
+                    var group = OptionsKanban.Groups[i];
+                    k.GroupInfo = new ViewInfo.TileViewGroupInfo { Group = new TileViewGroup(group.GroupValue) { KanbanGroup = group } };
+                    k.InGroupCaption = pt.Y < KanbanHeaderHeight;
+                    foreach (var t in GroupTiles(i)) if (t.Value.Contains(pt)) { k.RowHandle = t.Key; k.ItemInfo = new ViewInfo.TileViewItemInfo(); }
+                }
+                return k;
+            }
             var h = base.CalcHitInfo(pt);
             return new ViewInfo.TileViewHitInfo { HitPoint = h.HitPoint, RowHandle = h.RowHandle, HitTest = h.HitTest, ItemInfo = h.RowHandle >= 0 ? new ViewInfo.TileViewItemInfo() : null };
+        }
+
+        // The kanban board: a column for each of OptionsKanban.Groups (IndentBetweenGroups apart, sharing the grid's width),
+        // its caption on top and below it the tiles of the rows whose group column holds the group's value.
+        internal bool IsKanban { get { return OptionsTiles.LayoutMode == TileViewLayoutMode.Kanban && OptionsKanban.Groups.Count > 0 && GridControl != null; } }
+        int KanbanHeaderHeight { get { return GridControl.Font.Height * 2 + OptionsTiles.GroupTextPadding.Vertical; } }
+        System.Drawing.Rectangle GroupBounds(int index)
+        {
+            int n = OptionsKanban.Groups.Count, gap = OptionsTiles.IndentBetweenGroups;
+            var client = GridControl.ClientSize;
+            int width = Math.Max(1, (client.Width - gap * (n - 1)) / n);
+            return new System.Drawing.Rectangle(index * (width + gap), 0, width, client.Height);
+        }
+        List<KeyValuePair<int, System.Drawing.Rectangle>> GroupTiles(int index)
+        {
+            var tiles = new List<KeyValuePair<int, System.Drawing.Rectangle>>();
+            var column = GroupBounds(index);
+            var col = ColumnSet.GroupColumn;
+            int gap = Math.Max(2, OptionsTiles.IndentBetweenItems), height = OptionsTiles.ItemSize.Height > 0 ? OptionsTiles.ItemSize.Height : GridControl.Font.Height * 4;
+            int y = KanbanHeaderHeight + gap;
+            for (int row = 0; row < RowCount; row++)
+            {
+                if (col == null || !Equals(GetRowCellValue(row, col), OptionsKanban.Groups[index].GroupValue)) continue;
+                tiles.Add(new KeyValuePair<int, System.Drawing.Rectangle>(row, new System.Drawing.Rectangle(column.X + gap, y, column.Width - 2 * gap, height)));
+                y += height + gap;
+            }
+            return tiles;
+        }
+        /// <summary>The tile of a row as the handlers make it: its template (CustomItemTemplate), its texts (ItemCustomize).</summary>
+        TileViewItem Tile(int row)
+        {
+            var e = new TileViewCustomItemTemplateEventArgs(row, Templates, null);
+            CustomItemTemplate?.Invoke(this, e);
+            var item = new TileViewItem(row, e.Template);
+            if (e.Template == null) item.Elements.AddRange(TileTemplate);
+            ItemCustomize?.Invoke(this, new TileViewItemCustomizeEventArgs(item));
+            return item;
+        }
+        static string PlainText(string markup)
+        {
+            return System.Text.RegularExpressions.Regex.Replace((markup ?? "").Replace("<br>", "\n"), "<[^>]*>", "");
+        }
+        /// <summary>Draws the kanban board on the grid.</summary>
+        internal void DrawKanban(System.Drawing.Graphics g)
+        {
+            var font = GridControl.Font;
+            for (int i = 0; i < OptionsKanban.Groups.Count; i++)
+            {
+                var column = GroupBounds(i);
+                g.FillRectangle(System.Drawing.SystemBrushes.ControlLight, column);
+                var caption = new System.Drawing.Rectangle(column.X + 4, 0, column.Width - 8, KanbanHeaderHeight);
+                System.Windows.Forms.TextRenderer.DrawText(g, OptionsKanban.Groups[i].Caption, font, caption, System.Drawing.SystemColors.ControlText,
+                    System.Windows.Forms.TextFormatFlags.VerticalCenter | System.Windows.Forms.TextFormatFlags.EndEllipsis);
+                foreach (var t in GroupTiles(i))
+                {
+                    var item = Tile(t.Key);
+                    var back = item.AppearanceItem.Normal.BackColor;
+                    using (var b = new System.Drawing.SolidBrush(back.IsEmpty ? System.Drawing.SystemColors.Window : back)) g.FillRectangle(b, t.Value);
+                    g.DrawRectangle(t.Key == FocusedRowHandle ? System.Drawing.SystemPens.Highlight : System.Drawing.SystemPens.ControlDark, t.Value);
+                    var text = string.Join("\n", item.Elements.Where(e => !string.IsNullOrEmpty(e.Text)).Select(e => PlainText(e.Text)));
+                    System.Windows.Forms.TextRenderer.DrawText(g, text, font, System.Drawing.Rectangle.Inflate(t.Value, -4, -4), System.Drawing.SystemColors.ControlText,
+                        System.Windows.Forms.TextFormatFlags.WordBreak | System.Windows.Forms.TextFormatFlags.EndEllipsis);
+                }
+            }
         }
         /// <summary>The kanban group whose GroupValue equals the value, or null.</summary>
         public KanbanGroup GetKanbanGroupByValue(object value)

@@ -11,5 +11,7 @@ namespace DevExpress.XtraGrid.Views.Tile
         /// <summary>The handle of the group's first row (the stand-in has no group rows: invalid).</summary>
         public int RowHandle { get; set; } = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
         public string Text => Convert.ToString(GroupValue);
+        /// <summary>The kanban group the group stands for (not public: read by callers through reflection).</summary>
+        internal KanbanGroup KanbanGroup { get; set; }
     }
 }

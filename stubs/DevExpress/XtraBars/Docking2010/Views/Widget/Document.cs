@@ -30,9 +30,13 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             IsFloating = false;
             if (!(target is Document t)) return;
             bool below = orientation == System.Windows.Forms.Orientation.Vertical;
+            DockedTo = t; DockedBelow = below;
             ColumnIndex = below ? t.ColumnIndex : t.ColumnIndex + t.ColumnSpan;
             RowIndex = below ? t.RowIndex + t.RowSpan : t.RowIndex;
         }
+        /// <summary>The document this one was docked beside (null: it starts a column of the view's stack or free layout).</summary>
+        internal Document DockedTo { get; private set; }
+        internal bool DockedBelow { get; private set; }
         public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
         public DocumentProperties Properties { get; } = new DocumentProperties();
         public System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton> CustomHeaderButtons { get; } = new System.Collections.Generic.List<DevExpress.XtraEditors.ButtonPanel.IBaseButton>();
@@ -41,18 +45,37 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         public void RaiseCustomButtonClick(IButton button) { CustomButtonClick?.Invoke(this, new ButtonEventArgs(button)); }
         public event System.EventHandler Maximized;
         public event System.EventHandler Restored;
-        /// <summary>Maximized: the handlers set up MaximizedControl, then it is shown over the view (in the view's container,
-        /// filling it); restored: it is taken away before the handlers run (a handler may maximize again).</summary>
-        internal void RaiseMaximized() { Maximized?.Invoke(this, System.EventArgs.Empty); ShowMaximized(true); }
-        internal void RaiseRestored() { ShowMaximized(false); Restored?.Invoke(this, System.EventArgs.Empty); }
+        bool maximized;
+        WidgetContainer maximizedHost;
+        /// <summary>Maximized: the handlers set up MaximizedControl, then (unless a handler restored the document) it is shown
+        /// over the view in a container of its own, filling the view's container, with a header that restores it; restored:
+        /// it is taken away before the handlers run (a handler may maximize again).</summary>
+        internal void RaiseMaximized()
+        {
+            if (maximized) return;
+            maximized = true;
+            Maximized?.Invoke(this, System.EventArgs.Empty);
+            if (maximized) ShowMaximized(true);
+        }
+        internal void RaiseRestored()
+        {
+            if (!maximized) return;
+            maximized = false;
+            ShowMaximized(false);
+            Restored?.Invoke(this, System.EventArgs.Empty);
+        }
         void ShowMaximized(bool show)
         {
-            Control container = Control?.Parent?.Parent?.Parent;
+            var host = Control?.Parent as WidgetContainer;
+            Control container = host?.Parent?.Parent;
+            if (!show) { if (maximizedHost != null) maximizedHost.Parent?.Controls.Remove(maximizedHost); return; }
             if (MaximizedControl == null || container == null) return;
-            if (!show) { container.Controls.Remove(MaximizedControl); return; }
+            if (maximizedHost == null) maximizedHost = new WidgetContainer { Document = this, ShowsMaximized = true, Dock = DockStyle.Fill };
+            maximizedHost.Manager = host.Manager;
             MaximizedControl.Dock = DockStyle.Fill;
-            if (MaximizedControl.Parent != container) container.Controls.Add(MaximizedControl);
-            MaximizedControl.BringToFront();
+            if (MaximizedControl.Parent != maximizedHost) maximizedHost.Controls.Add(MaximizedControl);
+            if (maximizedHost.Parent != container) container.Controls.Add(maximizedHost);
+            maximizedHost.BringToFront();
         }
     }
 }
