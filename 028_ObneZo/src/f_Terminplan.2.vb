@@ -203,7 +203,7 @@ Partial Public Class F_Terminplan
                 If tileViewInfo.RowHandle >= 0 Then
                     Dim row = TryCast(tileViewAuftrag.GetRow(tileViewInfo.RowHandle), PlanItem)
                     ' Only the order ID is carried in the drag data, not the PlanItem.
-                    If row IsNot Nothing Then gcDataAuftrag.DoDragDrop(row.ID_Auftrag, DragDropEffects.Move)
+                    If row IsNot Nothing Then gcDataAuftrag.DoDragDrop(row.ID_Auftrag, DragDropEffects.Copy)
                 End If
             End If
         End If
