@@ -30,8 +30,14 @@ Public Class AdrJobs3Tests
         Field(Of DevExpress.XtraBars.BarButtonItem)(o, n).PerformClick()
     End Sub
 
+    ''' <summary>A click on the last button of a widget document's header (its container's top right): maximize, or restore
+    ''' while maximized, where the document may not be closed.</summary>
+    Friend Shared Sub ClickHeaderButton(ByVal pContainer As Control)
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pContainer, {New MouseEventArgs(MouseButtons.Left, 1, pContainer.Width - 10, 10, 0)})
+    End Sub
+
     ''' <summary>The quick edit of the address node's focused address; pStep on its address widget's editor (the widget
-    ''' maximized as its header button does); what the steps showed is returned.</summary>
+    ''' maximized with its header button); what the steps showed is returned.</summary>
     Private Function QuickEdit(ByVal pStep As Action(Of Object)) As String
         Dim shown As String = ""
         Dim failures = InMainWindow(Function(m)
@@ -39,10 +45,10 @@ Public Class AdrJobs3Tests
                                         Dim f = Application.OpenForms.OfType(Of CalneRio.F_AdresseDM)().Single()
                                         Messages()
                                         Dim doc = Field(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(f, "docAdr1")
-                                        DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, doc.Control.Parent.Handle, &HF030)
+                                        ClickHeaderButton(doc.Control.Parent)
                                         pStep(doc.MaximizedControl)
                                         shown = Messages()
-                                        DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, doc.Control.Parent.Handle, &HF120)
+                                        ClickHeaderButton(doc.MaximizedControl.Parent)
                                         f.Close()
                                         Return New List(Of String)
                                     End Function)
@@ -146,14 +152,16 @@ Public Class AdrJobs3Tests
 
     <Fact>
     Public Sub Calendar_AppointmentSaved_ShownAgainAfterReopening()
-        Dim listed As String = "", saved As String = ""
+        Dim listed As String = "", saved As String = "", navigated As Date
         Dim failures = InMainWindow(Function(m)
                                         Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
                                         Dim f = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
-                                        ' A new appointment, as a double click on a free time asks for it, saved in the appointment form.
+                                        navigated = Field(Of MonthCalendar)(f, "DateNavigator1").SelectionStart
+                                        ' A new appointment, as a double click on a free time asks for it, saved in the appointment form for tomorrow.
                                         WithSteps(Sub() Field(Of DevExpress.XtraScheduler.SchedulerControl)(f, "SchedulerControl1").CreateNewAppointment(),
                                                   StepOn(Of CalneRio.F_SchedulerNote)(Sub(w)
                                                                                           Field(Of Control)(w, "tbSubject").Text = "Holzverkauf Revier Nord"
+                                                                                          Field(Of Control)(w, "edtStartDate").Text = Today.AddDays(1).ToShortDateString()
                                                                                           Field(Of Button)(w, "btnOk").PerformClick()
                                                                                       End Sub))
                                         saved = Messages()
@@ -167,6 +175,8 @@ Public Class AdrJobs3Tests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("IN-AD-09", saved)
         Assert.Equal("Holzverkauf Revier Nord", listed)
+        Assert.Equal(Today, navigated) ' the date navigator on the calendar's day
+        Assert.Equal(Today.AddDays(1), CDate(DorlaVex.C_Data.Table("SELECT STARTDATE FROM SCH_APPOINTMENTS").Rows(0)(0)).Date)
     End Sub
 
     <Fact>

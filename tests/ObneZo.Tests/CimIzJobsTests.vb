@@ -134,7 +134,7 @@ Public Class CimIzJobsTests
     End Sub
 
     <Fact>
-    Public Sub Cockpit_ItsTilesShowTheirGridAndChart()
+    Public Sub Cockpit_ShowsItsTilesWithTheirGridAndChart()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'HUBER', N'Huber', N'Freiburg'), (N'MAIER', N'Maier', N'Basel')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_COCKPIT (NODE_NAME, NODE_TAG, LDNR, FUR_COCKPIT, TYPE, COMMAND) VALUES " &
                                    "(N'Adressen', N'ADRESSEN', 1, 1, N'TABLE', N'SELECT ID, KURZ, ORT FROM ADR'), " &
@@ -143,7 +143,8 @@ Public Class CimIzJobsTests
         InMain(Sub(f)
                    ImportJobsTests.FocusNode(f, "COCKPIT")
                    Dim all As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
-                   Dim tiles = CType(LogistikJobsTests.M(all(f).OfType(Of Global.ObneZo.ucCockpit).Single, "lModules"), IEnumerable(Of Global.ObneZo.CockpitModule))
+                   ' The tiles shown in the cockpit (its documents' controls, laid out after the cockpit was made).
+                   Dim tiles = all(all(f).OfType(Of Global.ObneZo.ucCockpit).Single).OfType(Of Global.ObneZo.CockpitModule).Where(Function(t) t.Visible).ToList
                    Dim grid = tiles.OfType(Of Global.ObneZo.ucCockpitGrid).Single
                    Assert.Equal({"HUBER", "MAIER"}, CType(LogistikJobsTests.M(grid, "gcData").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("KURZ").ToString))
                    Dim chart = tiles.OfType(Of Global.ObneZo.ucCockpitChart).Single

@@ -70,12 +70,27 @@ Public Class PlanJobs2Tests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
-    ''' <summary>The plan items of the worker's board (the first of the accordion).</summary>
-    Private Shared Function Board(f As Global.ObneZo.F_Terminplan) As List(Of Global.ObneZo.PlanItem)
+    ''' <summary>The grid of the worker's board (the first of the accordion).</summary>
+    Private Shared Function BoardGrid(f As Global.ObneZo.F_Terminplan) As DevExpress.XtraGrid.GridControl
         Dim ac = DirectCast(M(f, "acData"), DevExpress.XtraBars.Navigation.AccordionControl)
-        Dim b = ac.Elements(0).ContentContainer.Controls.OfType(Of Global.ObneZo.ucTerminWeekPlan)().Single()
-        Return DirectCast(DirectCast(M(b, "gcPlan"), DevExpress.XtraGrid.GridControl).DataSource, System.ComponentModel.BindingList(Of Global.ObneZo.PlanItem)).ToList()
+        Return DirectCast(M(ac.Elements(0).ContentContainer.Controls.OfType(Of Global.ObneZo.ucTerminWeekPlan)().Single(), "gcPlan"), DevExpress.XtraGrid.GridControl)
     End Function
+
+    ''' <summary>The plan items of the worker's board.</summary>
+    Private Shared Function Board(f As Global.ObneZo.F_Terminplan) As List(Of Global.ObneZo.PlanItem)
+        Return DirectCast(BoardGrid(f).DataSource, System.ComponentModel.BindingList(Of Global.ObneZo.PlanItem)).ToList()
+    End Function
+
+    ''' <summary>The order pIdAuftrag dragged from the orders list and dropped on the worker's board, in the middle of the
+    ''' day column pDay (0 to 4) of its week.</summary>
+    Private Shared Sub DropOrder(f As Global.ObneZo.F_Terminplan, pIdAuftrag As Integer, pDay As Integer)
+        Dim grid = BoardGrid(f)
+        Dim at = grid.PointToScreen(New Drawing.Point(grid.ClientSize.Width * (2 * pDay + 1) \ 10, grid.ClientSize.Height \ 2))
+        Dim e As New DragEventArgs(New DataObject(pIdAuftrag), 1, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragOver", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {e})
+        Assert.Equal(DragDropEffects.Copy, e.Effect)
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {e})
+    End Sub
 
     <Fact>
     Public Sub F_Terminplan_AnOrderPlannedForAWorker_Saved_Listed_ThenCopiedToAnotherDay()
@@ -90,9 +105,9 @@ Public Class PlanJobs2Tests
                 Assert.Equal(5, DirectCast(M(f, "dtPlanItems"), List(Of Global.ObneZo.PlanItem)).Where(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.BemerkungDay).Count())
                 Assert.Empty(Board(f))
                 Assert.Equal("A-1", DirectCast(M(f, "dtAuftrag"), List(Of Global.ObneZo.PlanItem)).Single().Caption)
-                ' The order dropped on the worker's Tuesday (the board's drop as the form takes it) and a remark for the week, saved.
+                ' The order dropped on the worker's Tuesday and a remark for the week, saved.
                 Click(f, "bbiBearbeiten")
-                Assert.True(CBool(Invoke(f, "HandleTerminPlanAdd", New Global.ObneZo.PlanItem(1, 1), monday.AddDays(1))))
+                DropOrder(f, 1, 1)
                 M(f, "ucrBemerkungWeek").Value = "Sturmholz zuerst"
                 Click(f, "bbiSpeichern")
                 Dim planned = Board(f).Single(Function(p) p.Typ = Global.ObneZo.PlanItemTyp.Auftrag)

@@ -62,9 +62,9 @@ Public Class VertragJobsTests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
     End Sub
 
-    ''' <summary>Maximizes or restores a document of the contract as the form itself posts it.</summary>
-    Private Shared Sub Doc(f As Form, d As Object, pMaximize As Boolean)
-        DevExpress.Skins.XtraForm.FormPainter.PostSysCommand(f, CType(d.Control.Parent, Control).Handle, If(pMaximize, &HF030, &HF120))
+    ''' <summary>Maximizes or restores a document of the contract with its header's button.</summary>
+    Private Shared Sub Doc(d As Object, pMaximize As Boolean)
+        AdrJobs3Tests.ClickHeaderButton(If(pMaximize, d.Control.Parent, d.MaximizedControl.Parent))
     End Sub
 
     <Fact>
@@ -76,7 +76,7 @@ Public Class VertragJobsTests
             Sub(f)
                 ' The quantities: a new line with its wood kind, saved; then its amount changed.
                 Dim dm = M(f, "docMengen")
-                Doc(f, dm, True)
+                Doc(dm, True)
                 Dim uq = dm.MaximizedControl
                 Click(uq, "bbiNeu")
                 M(uq, "uctBezeichnung").Value = "Fichte Abschnitte"
@@ -88,10 +88,10 @@ Public Class VertragJobsTests
                 Click(uq, "bbiBearbeiten")
                 M(uq, "ucnMenge").Value = "150"
                 Click(uq, "bbiSpeichern")
-                Doc(f, dm, False)
+                Doc(dm, False)
                 ' The deductions: a line saved, then its value changed.
                 Dim da = M(f, "docAbschlag")
-                Doc(f, da, True)
+                Doc(da, True)
                 Dim ua = da.MaximizedControl
                 Click(ua, "bbiBearbeiten")
                 M(ua, "sbAdd").PerformClick()
@@ -103,7 +103,7 @@ Public Class VertragJobsTests
                 Click(ua, "bbiBearbeiten")
                 gv.SetRowCellValue(gv.FocusedRowHandle, "WERT", 3D)
                 Click(ua, "bbiSpeichern")
-                Doc(f, da, False)
+                Doc(da, False)
             End Sub)
         Dim q = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, MENGE, SELEKTION_NG FROM VERTRAG_MENGEN WHERE ID_VERTRAG = 1")
         Assert.Equal(1, q.Rows.Count)
@@ -126,7 +126,7 @@ Public Class VertragJobsTests
         InContract(
             Sub(f)
                 Dim dm = M(f, "docMengen")
-                Doc(f, dm, True)
+                Doc(dm, True)
                 Dim uq = dm.MaximizedControl
                 Click(uq, "bbiNeu")
                 M(uq, "uctBezeichnung").Value = "Fichte lang"
@@ -138,7 +138,7 @@ Public Class VertragJobsTests
                 Click(uq, "bbiSpeichern")
                 Assert.True(uq.IsEditing)
                 Click(uq, "bbiAbbrechen")
-                Doc(f, dm, False)
+                Doc(dm, False)
             End Sub)
         Assert.Contains("FE-GL-35", Messages())
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_MENGEN").Rows.Count)
