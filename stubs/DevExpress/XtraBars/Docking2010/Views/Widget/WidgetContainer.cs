@@ -6,7 +6,8 @@ using DevExpress.Utils;
 namespace DevExpress.XtraBars.Docking2010.Views.Widget
 {
     /// <summary>The panel that hosts a widget document's control (or, maximized, its MaximizedControl) below a header: the
-    /// document's caption and the buttons its properties allow, maximize (restore while maximized) and close.</summary>
+    /// document's caption, its visible custom header buttons (their captions; a click raises the document's
+    /// CustomButtonClick) and the buttons its properties allow, maximize (restore while maximized) and close.</summary>
     public class WidgetContainer : Panel
     {
         const int HeaderHeight = 22, ButtonWidth = 20;
@@ -29,6 +30,21 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         bool CanMaximize { get { return Document != null && Allowed(p => p.AllowMaximize); } }
         Rectangle CloseButton { get { return new Rectangle(Width - 1 - ButtonWidth, 1, ButtonWidth, HeaderHeight - 2); } }
         Rectangle MaximizeButton { get { return new Rectangle(Width - 1 - ButtonWidth * (CanClose ? 2 : 1), 1, ButtonWidth, HeaderHeight - 2); } }
+        /// <summary>The visible custom header buttons, right to left before the standard ones, each as wide as its caption.</summary>
+        System.Collections.Generic.List<System.Tuple<IButton, Rectangle>> CustomButtons()
+        {
+            var buttons = new System.Collections.Generic.List<System.Tuple<IButton, Rectangle>>();
+            if (Document == null) return buttons;
+            int right = Width - 1 - ButtonWidth * ((CanClose ? 1 : 0) + (CanMaximize ? 1 : 0));
+            for (int i = Document.CustomHeaderButtons.Count - 1; i >= 0; i--)
+            {
+                if (!(Document.CustomHeaderButtons[i] is IButton b) || !b.Properties.Visible) continue;
+                int width = TextRenderer.MeasureText(b.Properties.Caption ?? "", Font).Width + 8;
+                right -= width;
+                buttons.Add(System.Tuple.Create(b, new Rectangle(right, 1, width, HeaderHeight - 2)));
+            }
+            return buttons;
+        }
 
         protected override void OnPaint(PaintEventArgs e)
         {
@@ -38,8 +54,13 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             var back = Document?.AppearanceCaption.BackColor ?? Color.Empty;
             using (var b = new SolidBrush(back.IsEmpty ? SystemColors.ControlLight : back)) g.FillRectangle(b, header);
             g.DrawRectangle(SystemPens.ControlDark, 0, 0, Width - 1, Height - 1);
-            var text = new Rectangle(6, 0, Width - 12 - ButtonWidth * 2, HeaderHeight);
+            var custom = CustomButtons();
+            var text = new Rectangle(6, 0, (custom.Count > 0 ? custom[custom.Count - 1].Item2.Left : Width - ButtonWidth * 2) - 12, HeaderHeight);
             TextRenderer.DrawText(g, Document?.Caption ?? "", Font, text, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
+            using (var underline = new Font(Font, FontStyle.Underline))
+                foreach (var b in custom)
+                    TextRenderer.DrawText(g, b.Item1.Properties.Caption, underline, b.Item2, b.Item1.Properties.Enabled ? ForeColor : SystemColors.GrayText,
+                        TextFormatFlags.VerticalCenter | TextFormatFlags.HorizontalCenter);
             if (CanClose)
             {
                 var r = Rectangle.Inflate(CloseButton, -6, -5);
@@ -68,6 +89,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
                 if (ShowsMaximized) Document.RaiseRestored(); else Document.RaiseMaximized();
             }
             else if (CanClose && CloseButton.Contains(e.Location)) View?.Close(Document);
+            else foreach (var b in CustomButtons()) if (b.Item2.Contains(e.Location) && b.Item1.Properties.Enabled) Document.RaiseCustomButtonClick(b.Item1);
         }
 
         protected override void OnEnter(System.EventArgs e)
