@@ -122,6 +122,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             table.ResumeLayout();
             // The controls of documents still in the view moved to the new table; the rest go with the old one.
             if (old != null) { container.Controls.Remove(old); old.Dispose(); }
+            foreach (var maximized in container.Controls.OfType<WidgetContainer>().Where(c => c.ShowsMaximized).ToList()) maximized.BringToFront();
         }
     }
 }
