@@ -141,7 +141,10 @@ Public Class CimIzJobsTests
                                    "(N'Orte', N'ORTE', 2, 1, N'CHART_BAR', N'SELECT ORT, COUNT(*) AS ANZAHL FROM ADR GROUP BY ORT')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'GR_COCKPIT', 1, 0)") ' the user's cockpit opened
         InMain(Sub(f)
-                   ImportJobsTests.FocusNode(f, "COCKPIT")
+                   ' The cockpit, then the address list, then the cockpit again (made anew on its shown page).
+                   For Each node In {"COCKPIT", "ADR_ALL", "COCKPIT"}
+                       ImportJobsTests.FocusNode(f, node)
+                   Next
                    Dim all As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(all(x)))
                    ' The tiles shown in the cockpit (its documents' controls, laid out after the cockpit was made).
                    Dim tiles = all(all(f).OfType(Of Global.ObneZo.ucCockpit).Single).OfType(Of Global.ObneZo.CockpitModule).Where(Function(t) t.Visible).ToList
