@@ -43,7 +43,7 @@ namespace DevExpress.XtraScheduler.UI
         /// <summary>The form's own layout (a derived form's designer moves and sizes what it changes): a label and its editor a
         /// row, the subject's, the location's (the label editor beside it in panel1), the start's and the end's (the date
         /// editor, then the time editor; all day beside them), the shown status's with the reminder beside it, the progress
-        /// panel, the description and the buttons; the resource editors only where the storage has resources.</summary>
+        /// panel, the description and the buttons; the resource editor only where the storage has resources.</summary>
         public AppointmentForm()
         {
             Controls.AddRange(new Control[] { chkAllDay, chkReminder, edtStartDate, edtEndDate, edtStartTime, edtEndTime, edtShowTimeAs, tbSubject, tbLocation, edtResource, edtResources, tbDescription, cbReminder, panel1, progressPanel, lblSubject, lblLocation, lblShowTimeAs, lblStartTime, lblEndTime, lblResource, btnOk, btnCancel, btnDelete, btnRecurrence });
@@ -58,7 +58,7 @@ namespace DevExpress.XtraScheduler.UI
             Place(chkAllDay, 316, 80, 100, 19, "All day event");
             Place(lblShowTimeAs, 15, 138, 75, 13, "Show time as:"); Place(edtShowTimeAs, 95, 135, 207, 20);
             Place(chkReminder, 316, 136, 80, 19, "Reminder"); Place(cbReminder, 400, 135, 102, 20);
-            Place(lblResource, 316, 106, 60, 13, "Resource:"); Place(edtResource, 380, 103, 122, 20); Place(edtResources, 380, 103, 122, 20);
+            Place(lblResource, 316, 106, 60, 13, "Resource:"); Place(edtResource, 380, 103, 122, 20); edtResources.Visible = false;
             Place(progressPanel, 15, 170, 487, 35); Place(lblPercentComplete, 0, 10, 75, 13, "% Complete:"); Place(tbProgress, 80, 5, 378, 27); Place(lblPercentCompleteValue, 469, 10, 18, 13);
             Place(tbDescription, 15, 210, 487, 150);
             Place(btnOk, 15, 370, 80, 23, "OK"); Place(btnCancel, 103, 370, 80, 23, "Cancel"); Place(btnDelete, 191, 370, 80, 23, "Delete"); Place(btnRecurrence, 279, 370, 80, 23, "Recurrence");
@@ -77,7 +77,7 @@ namespace DevExpress.XtraScheduler.UI
         public AppointmentForm(SchedulerControl control, Appointment apt, bool openRecurrenceForm) : this()
         {
             this.control = control; appointment = apt;
-            lblResource.Visible = edtResource.Visible = edtResources.Visible = control?.Storage != null && control.Storage.Resources.Count > 0;
+            lblResource.Visible = edtResource.Visible = control?.Storage != null && control.Storage.Resources.Count > 0;
             btnOk.Click += (s, e) => { if (SaveFormData(appointment)) { control?.Storage?.Commit(appointment); DialogResult = DialogResult.OK; } };
             btnCancel.Click += (s, e) => DialogResult = DialogResult.Cancel;
             btnDelete.Click += (s, e) => { control?.Storage?.Appointments.Remove(appointment); DialogResult = DialogResult.Abort; };
