@@ -27,6 +27,13 @@ UPDATE USERS SET PASSWORD = N'MoWTMeRPXmLQAZCmhSyqwA==:+eyCiQk6lFVifXRs5PtZ2meB3
     DATUM_ANDERUNG_PSW = GETDATE()
 WHERE KURZ = N'ADMIN'
 GO
+-- Master-password mode (C_Password.InitializeDPAPI): stored passwords are kept as ENC2: under the master password
+-- Forst-Master1, of which this is the verification token (C_PasswordEncryption.CreateVerificationToken). A machine
+-- without its PASSWORD_DPAPI_KEYS record asks for it at the start (C_Password.CreateDPAPIRecordForNewUser).
+INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DPAPI_ENABLED', 1)
+GO
+INSERT INTO OPTIONEN (PROPERTY, TEXT_VALUE) VALUES (N'DPAPI_VERIFICATION_TOKEN', N'lCLyqNk3H7p9LButR0oWnnQAn/hAf/7+8yFgI412X8CWFDr2yunzXp5JfA==')
+GO
 -- The 20 fixed groups of the main window's navigation bar (C_Main_TreeView.GroupMenu writes the same rows when they are
 -- missing), readable at every organisation level.
 INSERT INTO ACL_TREEVIEW (TREEVIEW, GROUP_LDNR, LESEN_0, LESEN_1, LESEN_2, LESEN_3, LESEN_4)

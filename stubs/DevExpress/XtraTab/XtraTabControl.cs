@@ -14,8 +14,14 @@ namespace DevExpress.XtraTab
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
         public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
-        public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { SelectedTab = value; } }
-        public int SelectedTabPageIndex { get { return SelectedIndex; } set { SelectedIndex = value; } }
+        /// <summary>A hidden page is not selected.</summary>
+        public XtraTabPage SelectedTabPage { get { return SelectedTab as XtraTabPage; } set { if (value == null || value.PageVisible) SelectedTab = value; } }
+        /// <summary>The index in TabPages, hidden pages counted.</summary>
+        public int SelectedTabPageIndex
+        {
+            get { return Pages.IndexOf(SelectedTabPage); }
+            set { if (value >= 0 && value < Pages.Count) SelectedTabPage = Pages[value]; }
+        }
         public event TabPageChangingEventHandler SelectedPageChanging;
         public event TabPageChangedEventHandler SelectedPageChanged;
         protected override void OnSelecting(TabControlCancelEventArgs e)
@@ -42,6 +48,20 @@ namespace DevExpress.XtraTab
             get { return (TabHeaderLocation)(int)Alignment; }
             set { Alignment = (TabAlignment)(int)value; }
         }
+        /// <summary>All pages in their order; the underlying TabControl holds the visible ones as its tabs.</summary>
+        internal readonly System.Collections.Generic.List<XtraTabPage> Pages = new System.Collections.Generic.List<XtraTabPage>();
         public new XtraTabPageCollection TabPages { get { return new XtraTabPageCollection(this); } }
+        /// <summary>Shows a tab for each visible page, in the pages' order, and none for a hidden one.</summary>
+        internal void ShowTabs()
+        {
+            var tabs = base.TabPages;
+            int at = 0;
+            foreach (var p in Pages)
+            {
+                if (!p.PageVisible) { tabs.Remove(p); continue; }
+                if (!tabs.Contains(p)) tabs.Insert(at, p);
+                at++;
+            }
+        }
     }
 }
