@@ -45,8 +45,9 @@ Public Class ObneZoStartTests
     End Function
 
     ''' <summary>Runs ObneZo.exe (no argument: its ini file beside the program) until until() holds or it ends; closes
-    ''' the windows whose title starts with closeTitle as a user would. The ini file that was there is put back.</summary>
-    Private Function RunExe(ini As String, closeTitle As String, until As Func(Of Boolean)) As Boolean
+    ''' the windows whose title starts with closeTitle as a user would. The ini file that was there is put back. exitCode:
+    ''' the program's, where it ended by itself.</summary>
+    Private Function RunExe(ini As String, closeTitle As String, until As Func(Of Boolean), Optional ByRef exitCode As Integer = -1) As Boolean
         Dim exe As String = GetType(ObneZo.F_Login).Assembly.Location
         Dim iniPath As String = Path.Combine(Path.GetDirectoryName(exe), "ObneZo_ini.xml")
         Dim before As String = If(File.Exists(iniPath), File.ReadAllText(iniPath), Nothing)
@@ -63,13 +64,28 @@ Public Class ObneZoStartTests
                     If until() Then reached = True : Exit While
                     If closeTitle IsNot Nothing Then X11Windows.CloseWindows(closeTitle)
                 End While
-                If Not p.HasExited Then p.Kill()
+                If Not p.HasExited Then p.Kill() Else exitCode = p.ExitCode
                 Return reached OrElse until()
             End Using
         Finally
             If File.Exists(iniPath) Then File.Copy(iniPath, Path.Combine(_dir, "ObneZo_ini.xml"), True) : File.Delete(iniPath)
             If before IsNot Nothing Then File.WriteAllText(iniPath, before)
         End Try
+    End Function
+
+    ''' <summary>The ini file that names the fresh database.</summary>
+    Private Function Ini() As String
+        Return "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings><connectionStrings>" &
+            "<add name=""ConnectionMSSQL"" providerName=""System.Data.SqlClient"" connectionString=""" & _connStr & """ /></connectionStrings></configuration>"
+    End Function
+
+    Private Function Scalar(sql As String) As Long
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Using cmd As New SqlCommand(sql, c)
+                Return CLng(cmd.ExecuteScalar())
+            End Using
+        End Using
     End Function
 
     <Fact>
@@ -88,25 +104,53 @@ Public Class ObneZoStartTests
     End Sub
 
     <Fact>
-    Public Sub StartPath_ReachesTheLogin_AndWithoutALicenceKeyNoMainWindow()
-        ' The ini names the fresh database: the start connects, reads its options and shows the login (closed here as a
-        ' user would). No licence key: the seed user could not get past the licence check, so the main window never shows.
-        Dim ini As String = "<?xml version=""1.0"" encoding=""utf-8""?><configuration><appSettings></appSettings><connectionStrings>" &
-            "<add name=""ConnectionMSSQL"" providerName=""System.Data.SqlClient"" connectionString=""" & _connStr & """ /></connectionStrings></configuration>"
-        Dim closed As Integer = 0
-        RunExe(ini, Nothing, Function()
-                                 closed += X11Windows.CloseWindows("")
-                                 Return False
-                             End Function)
+    Public Sub StartPath_MasterPasswordAndSeedLogin_ShowTheLicenceDialog_WithoutAKeyNoMainWindow()
+        ' The ini names the fresh database (master-password mode, no record of this machine): the start asks for the
+        ' master password and stores the machine's record; the login as ADMIN meets the licence check: the licence dialog
+        ' on its licence page alone. Closed without a key, the login is refused (the login stays); closed, the program ends.
+        DorlaVex.C_Data.Instance(_connStr)
+        Dim login As String = WfpLocCore.C_Loc.LoadColString(0, "156", "DE").Item("156") ' F_Login's title
+        Dim [step] As Integer = 0, licence As List(Of String) = Nothing, exitCode As Integer
+        RunExe(Ini(), Nothing, Function()
+                                   Select Case [step]
+                                       Case 0 : If X11Windows.TypeKeys("Master-Passwort", "Forst-Master1" & vbCr) Then [step] = 1
+                                       Case 1 : If X11Windows.Texts(login).Count > 0 Then [step] = 2
+                                       Case 2 : If X11Windows.TypeKeys(login, "ADMIN" & vbTab & "Forst-Start1") Then [step] = 3
+                                       Case 3 : If X11Windows.Click(login, login) Then [step] = 4
+                                       Case 4
+                                           licence = X11Windows.Texts("Einstellungen")
+                                           If licence.Count > 0 Then X11Windows.CloseWindows("Einstellungen") : [step] = 5
+                                       Case 5 : If X11Windows.Texts("Einstellungen").Count = 0 AndAlso X11Windows.CloseWindows(login) > 0 Then [step] = 6
+                                   End Select
+                                   Return False
+                               End Function, exitCode)
 
-        Assert.True(closed >= 1, "the login did not show")
-        Assert.False(File.Exists(_log), "a message was shown: " & If(File.Exists(_log), File.ReadAllText(_log), ""))
-        Using c As New SqlConnection(_connStr)
-            c.Open()
-            Using cmd As New SqlCommand("SELECT COUNT(*) FROM LOCK_USERS WHERE ID_LIZENZ_MODULE IS NOT NULL", c)
-                Assert.Equal(0L, CLng(cmd.ExecuteScalar()))
-            End Using
-        End Using
+        Assert.True([step] = 6, "at step " & [step] & ", messages: " & File.ReadAllText(_log))
+        Assert.Contains("Licence$", licence)
+        Assert.DoesNotContain("Allgemein$", licence)
+        Assert.Equal(0, exitCode)
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM PASSWORD_DPAPI_KEYS"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM LOCK_USERS WHERE ID_LIZENZ_MODULE IS NOT NULL"))
+        ' The one message: this machine has no record yet (then the master password is asked for).
+        Assert.Equal({"Fehlermeldung", "DPAPI: Kein Eintrag für diesen Benutzer/PC gefunden. Bitte wenden Sie sich an Ihren Administrator."}, File.ReadAllLines(_log))
+    End Sub
+
+    <Fact>
+    Public Sub StartPath_AWrongMasterPassword_EndsTheStart()
+        DorlaVex.C_Data.Instance(_connStr)
+        Dim login As String = WfpLocCore.C_Loc.LoadColString(0, "156", "DE").Item("156")
+        Dim typed As Boolean = False, loginShown As Boolean = False, exitCode As Integer
+        RunExe(Ini(), Nothing, Function()
+                                   If Not typed Then typed = X11Windows.TypeKeys("Master-Passwort", "Forst-Falsch1" & vbCr)
+                                   loginShown = loginShown OrElse X11Windows.Texts(login).Count > 0
+                                   Return False
+                               End Function, exitCode)
+
+        Assert.True(typed)
+        Assert.False(loginShown)
+        Assert.Equal(0, exitCode)
+        Assert.Contains("Das eingegebene Master-Passwort ist ungültig.", File.ReadAllText(_log))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM PASSWORD_DPAPI_KEYS"))
     End Sub
 
     <Fact>
