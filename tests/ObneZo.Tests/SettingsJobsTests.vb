@@ -293,6 +293,47 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub GlobalSettings_AMailAccountsPasswords_KeptUnderTheMasterPassword_AndShownAgain()
+        ' A fresh installation runs in master-password mode: the start stores this machine's record of the master password
+        ' (the README's; AppMgr asks for it) and so begins with it.
+        Assert.True(LanreTo.C_Password.CreateDPAPIRecord("Forst-Master1"))
+        Assert.Equal("Forst-Master1", LanviVo.C_SharedData.DPAPIMasterPassword)
+        ' The settings from their node: the logistics mail account (sending with its own credentials, its inbox) saved.
+        Dim page = Sub(f As Global.ObneZo.F_Einstellungen)
+                       Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpLogistik")
+                       Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcBRIRIVO").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpBririvoMail")
+                   End Sub
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                page(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Dim mail = Field(Of Object)(f, "ucEmailJALVEVIA")
+                Field(Of Object)(mail, "uctMailHost").Value = "127.0.0.1"
+                Field(Of Object)(mail, "uctMailMailFrom").Value = "logistik@forst.example"
+                Field(Of Object)(mail, "uctMailUsername").Value = "logistik"
+                Field(Of Object)(mail, "uctMailPassword").Value = "Post-Fach2026"
+                Field(Of Object)(f, "uctPOP3PasswordJALVEVIA").Value = "Ein-Gang2026"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim stored = DorlaVex.C_Data.Table("SELECT PASSWORD, INBOX_PASSWORD FROM EINST_EMAIL WHERE PROPERTY_NAME = N'LOGISTIK_JALVEVIA'").Rows(0)
+        Assert.StartsWith("ENC2:", stored("PASSWORD").ToString)
+        Assert.StartsWith("ENC2:", stored("INBOX_PASSWORD").ToString)
+
+        Dim shown As String() = Nothing
+        failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                page(f)
+                shown = {Field(Of Object)(Field(Of Object)(f, "ucEmailJALVEVIA"), "uctMailPassword").Value, Field(Of Object)(f, "uctPOP3PasswordJALVEVIA").Value}
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal({"Post-Fach2026", "Ein-Gang2026"}, shown)
+        Assert.Equal("", Messages())
+    End Sub
+
+    <Fact>
     Public Sub DatabaseBackup_WritesTheBackupFile_AndStatisticsRun_FromTheirNodes()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-G1-01', N'Datenbank sichern?', N'Back up?'), (N'SI-G1-02', N'Statistik aktualisieren?', N'Update statistics?')")
         Dim host As Form = Nothing
