@@ -4,8 +4,9 @@ Imports Microsoft.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
-''' The start of the main program (028 AppMgr, F_Login, C_Login) on a fresh stand-in database made from db/ (seed user
-''' ADMIN, password Forst-Start1, no licence key). Message boxes go to a log file (OBNEZO_MESSAGEBOX_LOG).
+''' The start of the main program (028 AppMgr, LanreTo C_Password, F_Login, C_Login) on a fresh stand-in database made
+''' from db/ (master password Forst-Master1, seed user ADMIN with the password Forst-Start1, no licence key), typed in as a
+''' user does (X11Windows). Message boxes go to a log file (OBNEZO_MESSAGEBOX_LOG).
 ''' </summary>
 Public Class ObneZoStartTests
     Implements IDisposable
@@ -116,7 +117,7 @@ Public Class ObneZoStartTests
                                        Case 0 : If X11Windows.TypeKeys("Master-Passwort", "Forst-Master1" & vbCr) Then [step] = 1
                                        Case 1 : If X11Windows.Texts(login).Count > 0 Then [step] = 2
                                        Case 2 : If X11Windows.TypeKeys(login, "ADMIN" & vbTab & "Forst-Start1") Then [step] = 3
-                                       Case 3 : If X11Windows.Click(login, login) Then [step] = 4
+                                       Case 3 : If X11Windows.Click(login, login) Then [step] = 4 ' its OK button bears the title
                                        Case 4
                                            licence = X11Windows.Texts("Einstellungen")
                                            If licence.Count > 0 Then X11Windows.CloseWindows("Einstellungen") : [step] = 5
@@ -137,6 +138,7 @@ Public Class ObneZoStartTests
 
     <Fact>
     Public Sub StartPath_AWrongMasterPassword_EndsTheStart()
+        ' Refused with its message; no record is stored and the login never shows.
         DorlaVex.C_Data.Instance(_connStr)
         Dim login As String = WfpLocCore.C_Loc.LoadColString(0, "156", "DE").Item("156")
         Dim typed As Boolean = False, loginShown As Boolean = False, exitCode As Integer
