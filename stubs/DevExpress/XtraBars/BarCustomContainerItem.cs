@@ -12,5 +12,12 @@ namespace DevExpress.XtraBars
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
         public BarItem AddItem(BarItem item) { return ItemLinks.Add(item); }
         public void AddItems(BarItem[] items) { foreach (var item in items) AddItem(item); }
+        /// <summary>A drop-down button whose menu lists the item's links.</summary>
+        internal override System.Windows.Forms.ToolStripItem CreateStrip()
+        {
+            var strip = new System.Windows.Forms.ToolStripDropDownButton();
+            PopupMenu.OpenWith(strip, () => PopupMenu.Links(ItemLinks, LinksPersistInfo));
+            return strip;
+        }
     }
 }

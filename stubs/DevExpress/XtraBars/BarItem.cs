@@ -15,11 +15,14 @@ namespace DevExpress.XtraBars
         public string AccessibleDescription { get; set; }
         public string Name { get; set; } = "";
         public BarManagerCategory Category { get; set; }
-        public bool Enabled { get => Strip.Enabled; set => Strip.Enabled = value; }
+        public bool Enabled { get => Strip.Enabled; set { _enabled = value; Strip.Enabled = value; } }
+        private bool _enabled = true;
         public object Tag { get; set; }
         public bool Visible { get => Visibility != BarItemVisibility.Never; set => Visibility = value ? BarItemVisibility.Always : BarItemVisibility.Never; }
         /// <summary>Never hides the item's button; the other values show it.</summary>
-        public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; } }
+        public BarItemVisibility Visibility { get => _visibility; set { _visibility = value; Strip.Visible = value != BarItemVisibility.Never; Ribbon?.RequestLayout(); } }
+        /// <summary>The ribbon whose items hold this item (it lays its strip out again when the item shows or hides).</summary>
+        internal DevExpress.XtraBars.Ribbon.RibbonControl Ribbon { get; set; }
         private BarItemVisibility _visibility = BarItemVisibility.Always;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemImageOptions ImageOptions { get; } = new BarItemImageOptions();
@@ -41,18 +44,43 @@ namespace DevExpress.XtraBars
         public BarShortcut ItemShortcut { get; set; }
         /// <summary>The item's image (ImageOptions.Image).</summary>
         public System.Drawing.Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
-        /// <summary>The tool strip item that shows this item and raises its ItemClick.</summary>
+        /// <summary>The tool strip item that shows this item and raises its ItemClick (an item with a menu: the menu's
+        /// entries raise theirs).</summary>
         internal ToolStripItem Strip
         {
             get
             {
-                if (_strip == null)
-                {
-                    _strip = new ToolStripButton();
-                    _strip.Click += (s, e) => PerformClick();
-                }
+                if (_strip == null) _strip = NewStrip();
                 return _strip;
             }
+        }
+        /// <summary>The kind of tool strip item the item needs now: a button; a drop-down for an item with a menu.</summary>
+        internal virtual ToolStripItem CreateStrip() { return new ToolStripButton(); }
+        ToolStripItem NewStrip()
+        {
+            var strip = CreateStrip();
+            strip.AutoToolTip = false;
+            if (strip is ToolStripSplitButton split) split.ButtonClick += (s, e) => PerformClick();
+            else if (!(strip is ToolStripDropDownItem)) strip.Click += (s, e) => PerformClick();
+            return strip;
+        }
+        /// <summary>After a change of the item's kind (a menu given or taken): a new tool strip item in the old one's place,
+        /// with its caption, state, tip and image.</summary>
+        internal void RenewStrip()
+        {
+            if (_strip == null || CreateStrip().GetType() == _strip.GetType()) return;
+            var old = _strip;
+            _strip = NewStrip();
+            _strip.Text = old.Text;
+            _strip.Enabled = _enabled;
+            _strip.Visible = Visible;
+            _strip.ToolTipText = old.ToolTipText;
+            _strip.Image = old.Image;
+            var owner = old.Owner;
+            if (owner == null) return;
+            int i = owner.Items.IndexOf(old);
+            owner.Items.Remove(old);
+            owner.Items.Insert(i, _strip);
         }
         /// <summary>Raises ItemClick when the item is enabled.</summary>
         public void PerformClick()

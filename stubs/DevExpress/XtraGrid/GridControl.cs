@@ -150,7 +150,7 @@ namespace DevExpress.XtraGrid
             Focus();
             var view = View;
             if (view == null) return;
-            view.RaiseMouseDown(e);
+            view.RaiseMouseDown(DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(e));
             if (e.Y < RowHeight)
             {
                 var gridView = view as GridView;
@@ -195,16 +195,26 @@ namespace DevExpress.XtraGrid
             else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
         }
 
+        /// <summary>The grid's and its view's Click and DoubleClick hand on DXMouseEventArgs: the button and point of the click
+        /// (one not made by the mouse: where the mouse is).</summary>
+        static DevExpress.Utils.DXMouseEventArgs MouseArgs(EventArgs e, Control grid)
+        {
+            var p = grid.PointToClient(MousePosition);
+            return DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(e as MouseEventArgs ?? new MouseEventArgs(MouseButtons.None, 0, p.X, p.Y, 0));
+        }
+
         protected override void OnClick(EventArgs e)
         {
-            base.OnClick(e);
-            if (mainView != null) mainView.RaiseClick(e);
+            var m = MouseArgs(e, this);
+            base.OnClick(m);
+            if (mainView != null) mainView.RaiseClick(m);
         }
 
         protected override void OnDoubleClick(EventArgs e)
         {
-            base.OnDoubleClick(e);
-            if (mainView != null) mainView.RaiseDoubleClick(e is MouseEventArgs m && !(e is DevExpress.Utils.DXMouseEventArgs) ? new DevExpress.Utils.DXMouseEventArgs(m.Button, m.Clicks, m.X, m.Y, m.Delta) : e);
+            var m = MouseArgs(e, this);
+            base.OnDoubleClick(m);
+            if (mainView != null) mainView.RaiseDoubleClick(m);
         }
 
         protected override void OnMouseMove(MouseEventArgs e) { base.OnMouseMove(e); mainView?.RaiseMouseMove(e); }
@@ -212,7 +222,7 @@ namespace DevExpress.XtraGrid
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
-            if (mainView != null) mainView.RaiseMouseUp(e);
+            if (mainView != null) mainView.RaiseMouseUp(DevExpress.Utils.DXMouseEventArgs.GetMouseArgs(e));
         }
 
         // Editing: a text box over the cell; its text is written back when the editor closes.

@@ -355,7 +355,18 @@ namespace DevExpress.XtraTreeList
             else Selection.Set(node);
             var old = focusedNode;
             focusedNode = node;
-            if (old != node) FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, node));
+            if (old == node) return;
+            FocusedNodeChanged?.Invoke(this, new FocusedNodeChangedEventArgs(old, node));
+            if (e.Action != TreeViewAction.Unknown) AfterFocusNode?.Invoke(this, new NodeEventArgs(node));
+        }
+        /// <summary>A node picked by the user (mouse, keys) takes the focus as FocusedNode does: BeforeFocusNode may refuse it.</summary>
+        protected override void OnBeforeSelect(TreeViewCancelEventArgs e)
+        {
+            base.OnBeforeSelect(e);
+            if (syncing || e.Cancel || e.Action == TreeViewAction.Unknown || !(e.Node?.Tag is TreeListNode node) || node == focusedNode || BeforeFocusNode == null) return;
+            var before = new BeforeFocusNodeEventArgs(focusedNode, node);
+            BeforeFocusNode(this, before);
+            if (!before.CanFocus) e.Cancel = true;
         }
 
         DevExpress.XtraEditors.CheckEdit checkEditor;

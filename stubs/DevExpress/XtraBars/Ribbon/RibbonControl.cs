@@ -1,11 +1,18 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonControl (a tool strip whose buttons raise the items' ItemClick).
+using System;
+using System.Collections.Generic;
 using System.ComponentModel;
+using System.Drawing;
+using System.Linq;
 using System.Windows.Forms;
 using DevExpress.Utils;
 using DevExpress.Utils.Menu;
 
 namespace DevExpress.XtraBars.Ribbon
 {
+    /// <summary>A tool strip that wraps its items into as many rows as they need: a tab a visible page (a click selects the
+    /// page) on the first row, then the items of the selected page's visible groups (a separator between groups), then the
+    /// quick access and page header items. Items set to Never, and the items of hidden pages and groups, are not shown.</summary>
     public class RibbonControl : ToolStrip, ISupportInitialize, IDXMenuManager
     {
         public RibbonOptionsSearchMenu OptionsSearchMenu { get; } = new RibbonOptionsSearchMenu();
@@ -16,6 +23,7 @@ namespace DevExpress.XtraBars.Ribbon
             _items = new RibbonBarItems(this);
             Manager = new RibbonBarManager(this);
             Dock = DockStyle.Top;
+            LayoutStyle = ToolStripLayoutStyle.Flow;
         }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public ImageOptions ApplicationButtonImageOptions { get; } = new ImageOptions();
@@ -68,10 +76,55 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPage SelectedPage
         {
             get { return selectedPage ?? (Pages.Count > 0 ? Pages[0] : null); }
-            set { if (value == selectedPage) return; var e = new RibbonPageChangingEventArgs(value); SelectedPageChanging?.Invoke(this, e); if (e.Cancel) return; selectedPage = value; SelectedPageChanged?.Invoke(this, System.EventArgs.Empty); }
+            set { if (value == selectedPage) return; var e = new RibbonPageChangingEventArgs(value); SelectedPageChanging?.Invoke(this, e); if (e.Cancel) return; selectedPage = value; RequestLayout(); SelectedPageChanged?.Invoke(this, System.EventArgs.Empty); }
         }
         public event System.EventHandler SelectedPageChanged;
-        internal void ShowItem(BarItem item) => base.Items.Add(item.Strip);
+
+        bool layoutPending;
+        readonly List<ToolStripItem> tabs = new List<ToolStripItem>();
+        ToolStripLabel rowEnd;
+        /// <summary>Shows the strip again once the running event is done (a page, group or item shown or hidden, a page selected).</summary>
+        internal void RequestLayout()
+        {
+            if (layoutPending || !IsHandleCreated || IsDisposed) return;
+            layoutPending = true;
+            BeginInvoke(new Action(() => { layoutPending = false; ShowSelectedPage(); }));
+        }
+        protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); ShowSelectedPage(); }
+        void ShowSelectedPage()
+        {
+            if (IsDisposed) return;
+            SuspendLayout();
+            base.Items.Clear();
+            tabs.Clear();
+            foreach (var page in Pages.Where(p => p.Visible))
+            {
+                var tab = new ToolStripButton(page.Text) { Checked = page == SelectedPage, AutoToolTip = false };
+                tab.Click += (s, e) => SelectedPage = page;
+                tabs.Add(tab);
+            }
+            rowEnd = tabs.Count == 0 ? null : new ToolStripLabel { AutoSize = false, Height = 1 };
+            base.Items.AddRange(tabs.Concat(rowEnd == null ? new ToolStripItem[0] : new ToolStripItem[] { rowEnd }).ToArray());
+            var shown = new HashSet<BarItem>(StatusBar?.ItemLinks ?? Enumerable.Empty<BarItem>());
+            var groups = SelectedPage != null && SelectedPage.Visible ? SelectedPage.Groups.Where(g => g.Visible).Select(g => g.ItemLinks.AsEnumerable()) : Enumerable.Empty<IEnumerable<BarItem>>();
+            bool any = false;
+            foreach (var links in groups.Concat(new[] { Toolbar.ItemLinks.Concat(PageHeaderItemLinks) }))
+            {
+                var items = links.Where(i => i != null && shown.Add(i)).ToList();
+                if (!items.Any(i => i.Visible)) continue;
+                if (any) base.Items.Add(new ToolStripSeparator());
+                any = true;
+                foreach (var i in items) base.Items.Add(i.Strip);
+            }
+            ResumeLayout();
+        }
+        /// <summary>The tabs' row ends with an empty label as wide as the rest of the row.</summary>
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            if (rowEnd != null) rowEnd.Width = Math.Max(0, DisplayRectangle.Width - tabs.Sum(t => t.GetPreferredSize(Size.Empty).Width + t.Margin.Horizontal) - rowEnd.Margin.Horizontal - 1);
+            base.OnLayout(e);
+        }
+        internal void ShowItem(BarItem item) { item.Ribbon = this; RequestLayout(); }
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -11,8 +11,10 @@ namespace DevExpress.XtraBars.Ribbon
         /// <summary>The ribbon the page was added to.</summary>
         public RibbonControl Ribbon { get; internal set; }
         public string Name { get; set; } = "";
-        public string Text { get; set; } = "";
-        public bool Visible { get; set; } = true;
+        public string Text { get { return text; } set { text = value; Ribbon?.RequestLayout(); } }
+        string text = "";
+        public bool Visible { get { return visible; } set { visible = value; Ribbon?.RequestLayout(); } }
+        bool visible = true;
         public System.Collections.Generic.List<ReduceOperation> ReduceOperations { get; } = new System.Collections.Generic.List<ReduceOperation>();
     }
 }

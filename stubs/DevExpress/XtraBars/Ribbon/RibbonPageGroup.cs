@@ -18,7 +18,8 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupItemsLayout ItemsLayout { get; set; }
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
-        public bool Visible { get; set; } = true;
+        public bool Visible { get { return visible; } set { visible = value; Ribbon?.RequestLayout(); } }
+        bool visible = true;
         /// <summary>The ribbon the group is shown in: as set by its form, else its page's.</summary>
         public RibbonControl Ribbon { get => ribbon ?? Page?.Ribbon; set => ribbon = value; }
         RibbonControl ribbon;

@@ -1,5 +1,6 @@
 // Stand-in for the DevExpress library: DevExpress.XtraBars.Ribbon.RibbonStatusBar.
 using System.ComponentModel;
+using System.Linq;
 using System.Windows.Forms;
 
 namespace DevExpress.XtraBars.Ribbon
@@ -11,5 +12,10 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControl Ribbon { get; set; }
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
+        protected override void OnHandleCreated(System.EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            foreach (var item in ItemLinks.Distinct()) Items.Add(item.Strip);
+        }
     }
 }

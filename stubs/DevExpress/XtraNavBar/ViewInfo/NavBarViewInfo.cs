@@ -1,11 +1,14 @@
 // Stand-in for the DevExpress library: DevExpress.XtraNavBar.ViewInfo.NavBarViewInfo.
 namespace DevExpress.XtraNavBar.ViewInfo
 {
+    /// <summary>The layout of a NavBarControl: where its groups' headers stand.</summary>
     public class NavBarViewInfo
     {
-        /// <summary>Scrolls a link into view; the stand-in draws no links, so nothing moves.</summary>
-        public void MakeLinkVisible(NavBarItemLink link) { }
-        /// <summary>The stand-in shows the active group over the whole control, with no header: its header bounds are empty, at the top.</summary>
-        public NavGroupInfoArgs GetGroupInfo(NavBarGroup group) { return new NavGroupInfoArgs(group, System.Drawing.Rectangle.Empty); }
+        readonly NavBarControl bar;
+        internal NavBarViewInfo(NavBarControl bar) { this.bar = bar; }
+        /// <summary>Scrolls the open group's links so that the link is shown.</summary>
+        public void MakeLinkVisible(NavBarItemLink link) { bar.MakeLinkVisible(link); }
+        /// <summary>The group's header bounds (empty for a hidden group).</summary>
+        public NavGroupInfoArgs GetGroupInfo(NavBarGroup group) { return new NavGroupInfoArgs(group, bar.HeaderBounds(group)); }
     }
 }
