@@ -226,4 +226,33 @@ Public Class ObneZoMainWalkTests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
     End Sub
 
+    ''' <summary>
+    ''' A click on a row of the address list as the mouse gives it (the grid's mouse down, up and click at a point of that row):
+    ''' the row is focused and the main window's click handler (the row's notices) runs without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub AddressList_ClickOnARow_FocusesItWithoutAnError()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'HUBER', N'Huber', N'Freiburg')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'MAIER', N'Maier', N'Basel')")
+        Dim focused As Integer = -1
+        Dim failures = InMainWindow(
+            Function(f)
+                Dim l As New List(Of String)
+                Try_("GR_ADR/ADR_ALL", NodesOf(f, l).First(Function(n) n.Item1 = "GR_ADR/ADR_ALL").Item2, l)
+                Dim gc = DirectCast(LogistikJobsTests.M(f, "gcLV"), DevExpress.XtraGrid.GridControl)
+                Dim gv = DirectCast(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim y = Enumerable.Range(0, gc.Height).First(Function(py) gv.CalcHitInfo(New Drawing.Point(5, py)).RowHandle = 1)
+                Dim mouse As New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)
+                Try_("click on row 1", Sub()
+                                           For Each m In {"OnMouseDown", "OnMouseUp", "OnClick"}
+                                               GetType(Control).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gc, {mouse})
+                                           Next
+                                       End Sub, l)
+                focused = gv.FocusedRowHandle
+                Return l
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.Equal(1, focused)
+    End Sub
+
 End Class

@@ -85,6 +85,13 @@ namespace DevExpress.XtraGrid
         int RowHeight { get { return Font.Height + 6; } }
         /// <summary>The data row under a client point, or InvalidRowHandle (header or empty space).</summary>
         internal int RowAt(Point pt) { int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
+        /// <summary>The visible column under a client x, or null.</summary>
+        internal GridColumn ColumnAt(int x)
+        {
+            if (View == null) return null;
+            foreach (var c in View.VisibleColumns) { if (x < c.Width) return c; x -= c.Width; }
+            return null;
+        }
         int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
 
         internal void RefreshView() { Invalidate(); }

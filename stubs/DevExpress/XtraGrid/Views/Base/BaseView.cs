@@ -45,11 +45,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler DataSourceChanged;
         /// <summary>Called by the grid when its data source or view changes.</summary>
         protected internal virtual void OnDataSourceChanged() { DataSourceChanged?.Invoke(this, EventArgs.Empty); }
-        /// <summary>What lies at a client point of the grid: a data row (RowHandle) or none; columns are not hit-tested.</summary>
+        /// <summary>What lies at a client point of the grid: a data row (RowHandle) and the column of its cell there, or none.</summary>
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(System.Drawing.Point pt)
         {
             int row = GridControl == null ? GridControl.InvalidRowHandle : GridControl.RowAt(pt);
-            return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo { HitPoint = pt, RowHandle = row, HitTest = row >= 0 ? DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.Row : DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.None };
+            return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo { HitPoint = pt, RowHandle = row, Column = row >= 0 ? GridControl.ColumnAt(pt.X) : null, HitTest = row >= 0 ? DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.Row : DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.None };
         }
         public bool Focus() { return GridControl != null && GridControl.Focus(); }
 

@@ -102,8 +102,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MakeRowVisible(int rowHandle) { MakeRowVisible(rowHandle, false); }
         public void MovePrev() { MoveBy(-1); }
         public int IndicatorWidth { get; set; } = -1;
-        /// <summary>Hit testing is not done; a point hits no row.</summary>
-        public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo CalcHitInfo(Point pt) { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo(); }
 
         /// <summary>The view's layout information.</summary>
         public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridViewInfo GetViewInfo() { return new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridViewInfo(this); }
