@@ -5,7 +5,9 @@ namespace DevExpress.XtraBars
 {
     public class BarItemLinkCollection : List<BarItem>
     {
-        public new BarItem Add(BarItem item) { base.Add(item); return item; }
+        public new BarItem Add(BarItem item) { base.Add(item); Changed?.Invoke(); return item; }
+        /// <summary>Called when a link is added (a ribbon group shows it).</summary>
+        internal System.Action Changed;
         public BarItem Add(BarItem item, string keyTip) { return Add(item); }
         /// <summary>Items added with beginGroup start a new group (a separator above them).</summary>
         public HashSet<BarItem> GroupStarts { get; } = new HashSet<BarItem>();

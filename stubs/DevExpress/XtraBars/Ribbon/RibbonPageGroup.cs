@@ -6,6 +6,7 @@ namespace DevExpress.XtraBars.Ribbon
 {
     public class RibbonPageGroup : Component
     {
+        public RibbonPageGroup() { ItemLinks.Changed = () => Ribbon?.RequestLayout(); }
         public DefaultBoolean CaptionButtonVisible { get; set; } = DefaultBoolean.Default;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();

@@ -7,7 +7,7 @@ namespace DevExpress.XtraBars.Ribbon
     {
         /// <summary>The page that holds the groups; a group added here knows its page (and so its ribbon).</summary>
         internal RibbonPage Owner;
-        public new void Add(RibbonPageGroup group) { base.Add(group); group.Page = Owner; }
+        public new void Add(RibbonPageGroup group) { base.Add(group); group.Page = Owner; Owner?.Ribbon?.RequestLayout(); }
         public new void AddRange(IEnumerable<RibbonPageGroup> groups) { foreach (var g in groups) Add(g); }
     }
 }
