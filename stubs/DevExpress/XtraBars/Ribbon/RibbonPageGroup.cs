@@ -6,6 +6,7 @@ namespace DevExpress.XtraBars.Ribbon
 {
     public class RibbonPageGroup : Component
     {
+        public RibbonPageGroup() { ItemLinks.Changed = () => Ribbon?.RequestLayout(); }
         public DefaultBoolean CaptionButtonVisible { get; set; } = DefaultBoolean.Default;
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
         public BarItemLinkCollection ItemLinks { get; } = new BarItemLinkCollection();
@@ -18,7 +19,8 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonPageGroupItemsLayout ItemsLayout { get; set; }
         public RibbonPageGroupState State { get; set; }
         public string Text { get; set; } = "";
-        public bool Visible { get; set; } = true;
+        public bool Visible { get { return visible; } set { visible = value; Ribbon?.RequestLayout(); } }
+        bool visible = true;
         /// <summary>The ribbon the group is shown in: as set by its form, else its page's.</summary>
         public RibbonControl Ribbon { get => ribbon ?? Page?.Ribbon; set => ribbon = value; }
         RibbonControl ribbon;
