@@ -1,8 +1,9 @@
 ' Written for the build from its callers (F_Main_Ribb, F_Einstellungen): the exchange of addresses (ADR) and care
-' contracts (WPV_KOPF) with another installation; no part held the class. The exchange folder is the option
-' PFAD_ADR_EXP_IMP / PFAD_WPV_EXP_IMP: an export writes the records as XML into its subfolder Export and sets
-' LAST_ADR_EXPORT / LAST_WPV_EXPORT (dd.mm.yyyy); an import reads the XML files of its subfolder Import (a record
-' whose ID exists is updated, any other added) and moves each read file into Import\Done.
+' contracts (WPV_KOPF) with another installation; no part held the class. The addresses' exchange folder is the
+' option PFAD_ADR_EXP_IMP (an export writes into its subfolder Export, an import reads its subfolder Import); the care
+' contracts' folders are the settings dialog's WPV_EXPORT_XML and WPV_IMPORT_XML themselves. An export writes the
+' records as XML and sets LAST_ADR_EXPORT / LAST_WPV_EXPORT (dd.mm.yyyy); an import reads the folder's XML files (a
+' record whose ID exists is updated, any other added) and moves each read file into its subfolder Done.
 Imports DorlaVex
 Imports LanviVo
 
@@ -17,21 +18,22 @@ Public Class C_Imp_Exp
     End Function
 
     Public Shared Function SyncWPV_Export(ByVal pForm As Form, ByVal pIDs As String, ByRef pOut As String) As Boolean
-        Return Export("WPV_KOPF", "PFAD_WPV_EXP_IMP", "LAST_WPV_EXPORT", pIDs, pOut)
+        Return Export("WPV_KOPF", "WPV_EXPORT_XML", "LAST_WPV_EXPORT", pIDs, pOut)
     End Function
 
     Public Shared Function SyncWPV_Import(ByVal pForm As Form, ByRef pList As String, ByRef pOut As String) As Boolean
-        Return Import("WPV_KOPF", "PFAD_WPV_EXP_IMP", pList, pOut)
+        Return Import("WPV_KOPF", "WPV_IMPORT_XML", pList, pOut)
     End Function
 
-    ' The exchange subfolder pSub of the option's folder; "" (with a message) when the option names no folder.
+    ' The exchange subfolder pSub of the option's folder (the folder itself for the settings dialog's own paths, *_XML); ""
+    ' (with a message) when the option names no folder.
     Private Shared Function ExchangeFolder(ByVal pOption As String, ByVal pSub As String) As String
         Dim strPath As String = CalbeTra.c_format.PathEnviroVariables(C_Optionen.GetText(pOption), True)
         If strPath = "" OrElse Not IO.Directory.Exists(strPath) Then
             C_MssgBox.Meldung("FE-GL-25{" & strPath & "}{" & pOption & "}", ucMssgBoxTyp.Critical, "", "")
             Return ""
         End If
-        strPath = IO.Path.Combine(strPath, pSub)
+        If Not pOption.EndsWith("_XML") Then strPath = IO.Path.Combine(strPath, pSub)
         IO.Directory.CreateDirectory(strPath)
         Return strPath
     End Function
@@ -66,7 +68,8 @@ Public Class C_Imp_Exp
                     lId = CInt(row("ID"))
                     C_Data.ExecuteSQL("UPDATE " & pTable & " SET " & String.Join(",", cols.Select(Function(c, i) c & " = @P" & i)) & " WHERE ID = " & lId, pars)
                 Else
-                    lId = CInt(C_Data.Table("INSERT INTO " & pTable & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", cols.Select(Function(c, i) "@P" & i)) & ") SELECT SCOPE_IDENTITY()", pars).Rows(0)(0))
+                    C_Data.ExecuteSQL("INSERT INTO " & pTable & " (" & String.Join(",", cols) & ") VALUES (" & String.Join(",", cols.Select(Function(c, i) "@P" & i)) & ")", pars)
+                    lId = CInt(C_Data.Table("SELECT MAX(ID) FROM " & pTable).Rows(0)(0))
                 End If
                 pList &= If(pList = "", "", ",") & lId
             Next

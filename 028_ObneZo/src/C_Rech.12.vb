@@ -45,6 +45,10 @@ Partial Public Class C_Rech
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF,ID_HAB) SELECT " & IdRechKopf & ",HAB_RECH_DATA.ID_HAB FROM HAB_RECH_DATA INNER JOIN #AUTOMAT_ABRECH ON #AUTOMAT_ABRECH.ID = HAB_RECH_DATA.ID_HAB WHERE HAB_RECH_DATA.ID_T_KAT_ADRESS = " & pIdTkatAdress & " AND HAB_RECH_DATA.ID_ADR = " & pIdAdr & " AND HAB_RECH_DATA.ID_VERTRAG_KOPF " & IIf(pIdVertragKopf = 0, " IS NULL", " = " & pIdVertragKopf) &
       If(pIdHabKopf = 0, " ", " AND HAB_RECH_DATA.ID_HAB IN ( SELECT ID FROM HAB WHERE  HAB.ID_HAB_KOPF=0" & pIdHabKopf & "  ) "))
 
+        ' The timber's lines in the category's standard columns, as the timber selection writes them for an invoice.
+        HolzSpalte_SetStandart(IdRechKopf)
+        SaveCol(IdRechKopf, True, 0)
+
         ' Contract prices are applied after the timber is linked. Surcharges and taxes come after
         ' that, and taxes are computed last.
         If pIdVertragKopf <> 0 Then

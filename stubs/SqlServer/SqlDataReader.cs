@@ -35,7 +35,7 @@ namespace Microsoft.Data.SqlClient
         public override long GetChars(int ordinal, long dataOffset, char[] buffer, int bufferOffset, int length) => _r.GetChars(ordinal, dataOffset, buffer, bufferOffset, length);
         public override string GetDataTypeName(int ordinal) => _r.GetDataTypeName(ordinal);
         public override DateTime GetDateTime(int ordinal) => _r.GetDateTime(ordinal);
-        public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
+        public override decimal GetDecimal(int ordinal) => Convert.ToDecimal(GetValue(ordinal));
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
         public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
@@ -67,12 +67,15 @@ namespace Microsoft.Data.SqlClient
             _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
         // SQL Server reads an expression over DECIMAL columns or with a decimal literal (CASE ... THEN 0.01, SUM(col), col * 2) as
         // numeric (Decimal); SQLite gives a REAL for it: an expression's (undeclared) column of REAL reads as Decimal here. A
-        // declared FLOAT or REAL column stays as it is. CAST(... AS NUMERIC|DECIMAL) [AS] name reads as Decimal, whole numbers too.
+        // declared FLOAT or REAL column stays as it is, a declared DECIMAL or NUMERIC column (kept as REAL) reads as Decimal.
+        // CAST(... AS NUMERIC|DECIMAL) [AS] name reads as Decimal, whole numbers too.
         private HashSet<string> _decs;
         private bool Numeric(int ordinal)
         {
             Type t = _r.GetFieldType(ordinal);
-            if (t != typeof(double) && t != typeof(long) || !string.IsNullOrEmpty(_r.GetDataTypeName(ordinal))) return false;
+            if (t != typeof(double) && t != typeof(long)) return false;
+            string declared = _r.GetDataTypeName(ordinal);
+            if (!string.IsNullOrEmpty(declared)) return Regex.IsMatch(declared, @"^\s*(DECIMAL|NUMERIC)\b", RegexOptions.IgnoreCase);
             if (t == typeof(double)) return true;
             if (_decs == null)
             {

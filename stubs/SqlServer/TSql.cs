@@ -93,7 +93,7 @@ namespace Microsoft.Data.SqlClient
             s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);
             // INFORMATION_SCHEMA.COLUMNS: the columns of every table and view, from SQLite's table_info.
             s = Regex.Replace(s, @"\bINFORMATION_SCHEMA\s*\.\s*COLUMNS\b", "(SELECT m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, "
-                + "lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END) AS DATA_TYPE, "
+                + "replace(lower(CASE WHEN instr(p.type, '(') > 0 THEN substr(p.type, 1, instr(p.type, '(') - 1) ELSE p.type END), ' float', '') AS DATA_TYPE, "
                 + "CASE WHEN instr(upper(p.type), 'CHAR') > 0 THEN CASE WHEN instr(p.type, '(') > 0 THEN CAST(substr(p.type, instr(p.type, '(') + 1) AS INTEGER) ELSE -1 END END AS CHARACTER_MAXIMUM_LENGTH, "
                 + "CASE WHEN (instr(upper(p.type), 'DEC') > 0 OR instr(upper(p.type), 'NUMERIC') > 0) AND instr(p.type, '(') > 0 THEN CAST(substr(p.type, instr(p.type, '(') + 1) AS INTEGER) END AS NUMERIC_PRECISION, "
                 + "CASE WHEN instr(p.type, ',') > 0 THEN CAST(substr(p.type, instr(p.type, ',') + 1) AS INTEGER) END AS NUMERIC_SCALE, "
@@ -206,6 +206,10 @@ namespace Microsoft.Data.SqlClient
                 s = Regex.Replace(s, @"\)\s*ON\s+(""PRIMARY""|PRIMARY)(?=\s*\))", ")", I);
                 if (s.Contains("AUTOINCREMENT")) s = Regex.Replace(s, @",\s*CONSTRAINT\s+\w+\s+PRIMARY\s+KEY\s*\(\s*\w+(\s+(ASC|DESC))?\s*\)", "", I);
             }
+            // A DECIMAL or NUMERIC column keeps its values as REAL (SQLite's NUMERIC affinity keeps a whole number as an integer): the
+            // column, and an expression over it, read as Decimal with whole numbers too, as SQL Server's numeric does.
+            if (Regex.IsMatch(s, @"^\s*(CREATE\s+TABLE|ALTER\s+TABLE\s+[\w""#]+\s+ADD)\b", I))
+                s = Regex.Replace(s, @"(?<=[\w""]\s+)\b(DECIMAL|NUMERIC)\b(?!\s+FLOAT)", "$1 FLOAT", I);
             // A foreign key added to a table (ALTER TABLE t WITH CHECK ADD CONSTRAINT f FOREIGN KEY (c) REFERENCES r (ID)) and its
             // check switched on or off: SQLite adds no constraint to a table made, and keys are not enforced here.
             s = Regex.Replace(s, @"\bALTER\s+TABLE\s+\w+\s+(WITH\s+(NO)?CHECK\s+)?ADD\s+CONSTRAINT\s+\w+\s+FOREIGN\s+KEY\s*\([^)]*\)\s*REFERENCES\s+\w+\s*\([^)]*\)", "", I);

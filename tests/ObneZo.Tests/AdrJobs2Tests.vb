@@ -181,11 +181,14 @@ Public Class AdrJobs2Tests
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Assert.Equal("Tanne", DorlaVex.C_Data.Table("SELECT NAME FROM ADR WHERE ID = 1").Rows(0)(0).ToString)
-        ' The node's delete: asked, locked, deleted.
+        ' The node's delete: asked, locked, deleted with its own rows (category, bank account, journal entry with its document).
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_BANK (ID_ADR) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_JOURNAL (ID_ADR) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_JOURNAL_DOKUMENTE (ID_ADR_JOURNAL) VALUES (1)")
         Using main As New Form()
             Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(main, "ADR_KUNDE", "1"), Messages())
         End Using
-        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR WHERE ID = 1").Rows(0)(0)))
+        Assert.Equal("0|0|0|0|0", String.Join("|", DorlaVex.C_Data.Table("SELECT (SELECT COUNT(*) FROM ADR WHERE ID = 1), (SELECT COUNT(*) FROM ADR_KAT), (SELECT COUNT(*) FROM ADR_BANK), (SELECT COUNT(*) FROM ADR_JOURNAL), (SELECT COUNT(*) FROM ADR_JOURNAL_DOKUMENTE)").Rows(0).ItemArray))
     End Sub
 
     ''' <summary>Runs pOpen in a shown window; each step runs once on the first shown form of the type it names (the dialogs that pOpen opens), which the step closes.</summary>

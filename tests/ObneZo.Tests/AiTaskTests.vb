@@ -255,6 +255,27 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
+    Public Sub Task_NewFromTheTaskList_IsSaved()
+        ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens an empty
+        ' task, given a title there and saved.
+        OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
+            Sub(m)
+                Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
+                Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(15)
+                Do While list Is Nothing AndAlso Now < until ' the list follows the logo shown first
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                    list = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeListView)().FirstOrDefault()
+                Loop
+                Click(CType(LogistikJobsTests.M(list, "btnNew"), Control))
+                Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
+                CType(LogistikJobsTests.M(item, "teTitle"), DevExpress.XtraEditors.TextEdit).EditValue = "Polter 12 vermessen"
+                Click(CType(LogistikJobsTests.M(item, "btnSave"), Control))
+            End Sub)
+        Assert.Equal("Polter 12 vermessen|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT TITEL, ID_USERS, ID_USERS_AUFGABE FROM AUFGABE").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub Message_Sent_IsInTheOtherUsersInbox_AndReadThere()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
         Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))

@@ -102,6 +102,7 @@ Public Class CimIzJobsTests
                    LogistikJobsTests.Click(a, "bbiAbgleich")
                    a.Close()
                End Sub)
+        Assert.Equal("", Messages())
         Assert.Equal({"1", "1"}, DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
@@ -153,10 +154,12 @@ Public Class CimIzJobsTests
     End Sub
 
     <Fact>
-    Public Sub CareContracts_ExportedToTheOptionsFolder_AndImportedBack()
-        Dim exchange As String = IO.Path.Combine(_dir, "wpv")
-        IO.Directory.CreateDirectory(exchange)
-        LanviVo.C_Optionen.SetText("PFAD_WPV_EXP_IMP", exchange) ' the settings' exchange folder of care contracts,
+    Public Sub CareContracts_ExportedToTheSetFolder_AndImportedFromTheSetFolder_AsANewContract()
+        Dim export As String = IO.Path.Combine(_dir, "wpv-export"), import As String = IO.Path.Combine(_dir, "wpv-import")
+        IO.Directory.CreateDirectory(export)
+        IO.Directory.CreateDirectory(import)
+        LanviVo.C_Optionen.SetText("WPV_EXPORT_XML", export) ' the settings' folders of care contracts,
+        LanviVo.C_Optionen.SetText("WPV_IMPORT_XML", import)
         LanviVo.C_Optionen.SetText("EXP_IMP_WPV", "1") ' exchanged by hand
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER, BEMERKUNG, ID_ACL) VALUES (N'WPV-1', N'Pflege Nord', 1)")
         ' As the login sets them on an installation with a master password (the settings' mail passwords).
@@ -191,19 +194,19 @@ Public Class CimIzJobsTests
                    user.Start()
                    Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "GLOB_EINSTEL", False)
                End Sub)
-        Dim exported = IO.Directory.GetFiles(IO.Path.Combine(exchange, "Export")).Single
+        Dim exported = IO.Directory.GetFiles(export).Single
         Assert.Equal(Today.ToString("dd.MM.yyyy"), LanviVo.C_Optionen.GetText("LAST_WPV_EXPORT"))
-        DorlaVex.C_Data.ExecuteSQL("UPDATE WPV_KOPF SET BEMERKUNG = N'geändert'")
-        IO.Directory.CreateDirectory(IO.Path.Combine(exchange, "Import"))
-        IO.File.Copy(exported, IO.Path.Combine(exchange, "Import", IO.Path.GetFileName(exported)))
+        ' The other installation, which holds no contract of that ID, reads the file in.
+        DorlaVex.C_Data.ExecuteSQL("DELETE FROM WPV_KOPF")
+        IO.File.Copy(exported, IO.Path.Combine(import, IO.Path.GetFileName(exported)))
         onSettings = Sub(s) press(s, "sbWPVImport")
         InMain(Sub(f)
                    user.Start()
                    Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "GLOB_EINSTEL", False)
                End Sub)
         LanviVo.C_SharedData.DPAPIEnabled = False
-        Assert.Equal("Pflege Nord", DorlaVex.C_Data.Table("SELECT BEMERKUNG FROM WPV_KOPF WHERE ID = 1").Rows(0)(0).ToString)
-        Assert.True(IO.File.Exists(IO.Path.Combine(exchange, "Import", "Done", IO.Path.GetFileName(exported))))
+        Assert.Equal("WPV-1|Pflege Nord", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, BEMERKUNG FROM WPV_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.True(IO.File.Exists(IO.Path.Combine(import, "Done", IO.Path.GetFileName(exported))))
     End Sub
 
     <Fact>

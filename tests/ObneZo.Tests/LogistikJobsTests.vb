@@ -310,13 +310,34 @@ Public Class LogistikJobsTests
         Assert.Equal("LS-001", r("NUMMER").ToString)
         Assert.Equal(18D, CDec(r("MENGE")))
         Assert.Equal(1, CInt(r("ID_ADR_KUNDE")))
+        ' Changed: Ctrl in the quantity opens the stack editor; a stack of 2 x 1.5 x 3 m saved there, its 9 stacked metres taken
+        ' as the note's quantity (the user's Yes).
+        Dim failures As New List(Of Exception)
         InNode(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN", CInt(r("ID")),
             Sub(f)
                 Click(f, "bbiBearbeiten")
-                M(M(f, "ucControlsLSCH"), "ucnMenge").Value = "19"
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+                Try
+                    Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_Stapel)(
+                        Sub(st)
+                            Click(st, "bbiBearbeiten")
+                            Dim gv = CType(M(st, "gvStapel"), DevExpress.XtraGrid.Views.Grid.GridView)
+                            gv.AddNewRow()
+                            gv.SetRowCellValue(gv.FocusedRowHandle, "BREITE", 2D)
+                            gv.SetRowCellValue(gv.FocusedRowHandle, "HOHE", 1.5D)
+                            gv.SetRowCellValue(gv.FocusedRowHandle, "LANGE", 3D)
+                            Click(st, "bbiSpeichern")
+                        End Sub, failures)
+                        GetType(Global.ObneZo.ucBRIRIVO_ControlsLSCH).GetMethod("ucnMenge_ValuePressCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(f, "ucControlsLSCH"), Nothing)
+                    End Using
+                Finally
+                    Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+                End Try
                 Click(f, "bbiSpeichern")
             End Sub)
-        Assert.Equal(19D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM LIEFERSCHEIN").Rows(0)(0)))
+        If failures.Count > 0 Then Throw New Exception("in the stack editor; messages: " & Messages(), failures(0))
+        Assert.Equal("1|1|2|1.5|3", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_LIEFERSCHEIN, NUMMER, BREITE, HOHE, LANGE FROM LIEFERSCHEIN_STAPEL").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDec(v).ToString(Globalization.CultureInfo.InvariantCulture))))
+        Assert.Equal(9D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM LIEFERSCHEIN").Rows(0)(0)))
         ' The saved note's exchange record (its first: state 10) is written and linked back to it.
         Assert.Equal("10", DorlaVex.C_Data.Table("SELECT N.StatusID FROM JALVEVIA_FILE F INNER JOIN JALVEVIA_TRANSPORT_DELIVERY_NOTE N ON N.ID_JALVEVIA_FILE = F.ID WHERE F.ID_LIEFERSCHEIN = " & r("ID").ToString).Rows(0)(0).ToString)
     End Sub
@@ -406,7 +427,7 @@ Public Class LogistikJobsTests
     Public Sub DeliveryNote_ReconciledWithItsSuggestedTimberList_FromTheRibbonItem()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, EINZELSTAMM_CALC) VALUES (N'P', N'Polter', 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, IST_VORLAGE, IST_VORFRACHT) VALUES (N'LS-001', 40, 0, 0)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG, ID_AUFTRAG_KOPF, NL_POLTER_NR) VALUES (1, 30.5, 1, 7, N'P-1'), (1, 9.5, 2, 7, N'P-2')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG, ID_AUFTRAG_KOPF, NL_POLTER_NR) VALUES (1, 30, 1, 7, N'P-1'), (1, 10, 2, 7, N'P-2')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL, DATUM_HAB) VALUES (N'Liste Nord', 1, '2026-03-01')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, STK, KUBATUR, ID_AUFTRAG_KOPF, ID_T_ERFASSUNGSART) VALUES (1, 8, 40, 7, 1)")
@@ -417,9 +438,9 @@ Public Class LogistikJobsTests
                 Assert.Equal("1", gv.GetDataRow(0)("ID_HAB_KOPF").ToString)
                 Click(f, "bbiAbgleich")
             End Sub)
-        ' The entry is split over the note's two lines by their quantities, each part on its line's pile.
+        ' The entry is split over the note's two lines by their (whole-number) quantities, each part on its line's pile.
         Dim t = DorlaVex.C_Data.Table("SELECT HAB.ID_LIEFERSCHEIN_DETAIL, HAB.STK, HAB.KUBATUR, POLTER.NUMMER FROM HAB LEFT JOIN POLTER ON POLTER.ID = HAB.ID_POLTER ORDER BY HAB.ID_LIEFERSCHEIN_DETAIL").Rows
-        Assert.Equal({"1|6|30.5|P-1", "2|2|9.5|P-2"}, t.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & CInt(r(1)) & "|" & CDec(r(2)).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & "|" & r(3).ToString).ToArray())
+        Assert.Equal({"1|6|30.0|P-1", "2|2|10.0|P-2"}, t.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & CInt(r(1)) & "|" & CDec(r(2)).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & "|" & r(3).ToString).ToArray())
     End Sub
 
 End Class

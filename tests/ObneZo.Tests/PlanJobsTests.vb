@@ -375,8 +375,17 @@ Public Class PlanJobsTests
     End Sub
 
     ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
-    ''' with one field of its own, a number (a column added).</summary>
+    ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field).</summary>
     Private Sub NewObjectType()
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                                  CType(LogistikJobsTests.M(h, "bOK"), Button).PerformClick()
+                              End Sub
+        pick.Start()
         InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
                                                Sub(f)
                                                    M(f, "uctTableNameLogic").Value = "Hochstand"
@@ -387,9 +396,11 @@ Public Class PlanJobsTests
                                                    Click(f, "bbiNeu")
                                                    M(f, "uctFieldNameLogic").Value = "Hoehe"
                                                    M(f, "uctFieldNamePhysical").Value = "HOEHE"
-                                                   M(f, "uctDataType").Value = "INT"
+                                                   GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("uctDataType_ValuePressCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                                                   Assert.Equal("INT", M(f, "uctDataType").Value)
                                                    Click(f, "bbiSpeichern")
                                                End Sub)
+        pick.Dispose()
     End Sub
 
     ''' <summary>The free object's field made for the type's field HOEHE (F_A_GTO.LoadControls).</summary>

@@ -93,12 +93,13 @@ Public Class RechJobs2Tests
     ''' clicked. pOwners: the entries' forest owners (HAB_RECH_DATA rows).</summary>
     Private Function SerienBeleg(pOwners As String) As Boolean
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
-                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART, IST_KALK_AUSSCHLIESSEN) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1, 0)",
                        "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Huber', N'HU'), ('101', N'Maier', N'MA')",
                        "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
                        "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
                        "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10), (1, N'2', 1, 2, 6, 6), (2, N'3', 1, 1, 4, 4)",
                        "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES " & pOwners,
+                       "UPDATE HAB_RECH_DATA SET ID_T_ME = 1, PREIS_EINH = 40", ' the owners' price
                        "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_WALDB', 1, 1)",
                        "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_WALDB', 1, 1)",
                        "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_WALDB', 1, 1)"}
@@ -142,6 +143,21 @@ Public Class RechJobs2Tests
         Assert.True(SerienBeleg("(1, 1, 1), (2, 1, 2), (3, 1, 1)"), Messages())
         ' One invoice a forest owner of the selected list, each with its entry; entry 3 of the other list on none.
         Assert.Equal("1 1 1|1 2 2", String.Join("|", DorlaVex.C_Data.Table("SELECT RECH_KOPF.ID_T_KAT_ADRESS, RECH_KOPF.ID_ADR_KU, RECH_HOLZ_HAB.ID_HAB FROM RECH_KOPF INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        ' Each with its entry's line (10 fm and 6 fm at 40) and its totals.
+        Assert.Equal("10 40 400 400|6 40 240 240", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT), CAST(RECH_KOPF.NETTOPREIS_HOLZ AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID INNER JOIN RECH_KOPF ON RECH_KOPF.ID = RECH_HOLZ.ID_RECH_KOPF ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        ' The first opened from the forest owners' invoice node.
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_WALDB", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               f.Close()
+                               If f.Visible Then f.Dispose()
+                           End Sub
+        t.Start()
+        Application.Run(f)
+        t.Dispose()
+        Assert.False(CBool(DorlaVex.C_Data.Table("SELECT IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 
     <Fact>

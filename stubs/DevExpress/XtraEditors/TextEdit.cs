@@ -38,7 +38,8 @@ namespace DevExpress.XtraEditors
         }
         void SetEditValue(object value, bool updateText)
         {
-            if (Equals(editValue, value)) return;
+            // An empty value (null or DBNull, as a data binding pushes it) replacing an empty one is no change.
+            if (Equals(editValue, value) || (editValue == null || editValue is DBNull) && (value == null || value is DBNull)) return;
             ChangingEventArgs e = new ChangingEventArgs(editValue, value);
             EditValueChanging?.Invoke(this, e);
             if (e.Cancel) { if (!updateText) ShowValue(); return; }

@@ -183,9 +183,10 @@ namespace DevExpress.XtraGrid.Views.Base
         static object UnboundValue(object row, GridColumn column)
         {
             var dr = (row as DataRowView)?.Row;
-            if (dr == null || column == null || column.UnboundType == UnboundColumnType.Bound || string.IsNullOrEmpty(column.UnboundExpression)) return null;
+            // A column is unbound by its UnboundType or, as the library derives that from it, by its UnboundDataType.
+            if (dr == null || column == null || column.UnboundType == UnboundColumnType.Bound && column.UnboundDataType == null || string.IsNullOrEmpty(column.UnboundExpression)) return null;
             var t = dr.Table.Clone();
-            try { t.Columns.Add("\u0001unbound", column.UnboundType == UnboundColumnType.Decimal ? typeof(decimal) : typeof(object), column.UnboundExpression); }
+            try { t.Columns.Add("\u0001unbound", column.UnboundType == UnboundColumnType.Decimal ? typeof(decimal) : column.UnboundDataType ?? typeof(object), column.UnboundExpression); }
             catch (Exception ex) when (ex is SyntaxErrorException || ex is EvaluateException) { return null; }
             t.ImportRow(dr);
             var v = t.Rows[0]["\u0001unbound"];

@@ -1,0 +1,5 @@
+-- midetor_ANGEBOT_KOPF_INS @ID_ACL, @ID_USERS, @ID_T_KAT_ADRESS: a new offer header of the address category with its free
+-- fields' row (the offer wizard, C_WizardAngebot, fills both); returns its ID.
+INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, IST_NETTO) VALUES (@ID_ACL, @ID_T_KAT_ADRESS, 0);
+INSERT INTO ANGEBOT_KOPF_FREE (ID_ANGEBOT_KOPF) VALUES (SCOPE_IDENTITY());
+SELECT ID_ANGEBOT_KOPF AS ID FROM ANGEBOT_KOPF_FREE WHERE ID = SCOPE_IDENTITY();
