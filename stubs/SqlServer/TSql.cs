@@ -208,6 +208,10 @@ namespace Microsoft.Data.SqlClient
             }
             // A DECIMAL or NUMERIC column keeps its values as REAL (SQLite's NUMERIC affinity keeps a whole number as an integer): the
             // column, and an expression over it, read as Decimal with whole numbers too, as SQL Server's numeric does.
+            // A column added with a type SQL Server does not have is refused, as there (SQLite would take any name).
+            var added = Regex.Match(s, @"^\s*ALTER\s+TABLE\s+[\w""#]+\s+ADD\s+(?!(CONSTRAINT|DEFAULT|PRIMARY|UNIQUE|CHECK|FOREIGN|INDEX)\b)[\w""]+\s+(?!AS\b)(\w+)", I);
+            if (added.Success && !Regex.IsMatch(added.Groups[2].Value, @"^(BIGINT|INT|SMALLINT|TINYINT|BIT|DECIMAL|NUMERIC|MONEY|SMALLMONEY|FLOAT|REAL|DATE|DATETIME|DATETIME2|SMALLDATETIME|DATETIMEOFFSET|TIME|CHAR|VARCHAR|NCHAR|NVARCHAR|TEXT|NTEXT|BINARY|VARBINARY|IMAGE|UNIQUEIDENTIFIER|XML|GEOGRAPHY|GEOMETRY|HIERARCHYID|SQL_VARIANT|ROWVERSION|TIMESTAMP|SYSNAME)$", I))
+                throw new SqlException(2715, "Column, parameter, or variable #1: Cannot find data type " + added.Groups[2].Value + ".");
             if (Regex.IsMatch(s, @"^\s*(CREATE\s+TABLE|ALTER\s+TABLE\s+[\w""#]+\s+ADD)\b", I))
                 s = Regex.Replace(s, @"(?<=[\w""]\s+)\b(DECIMAL|NUMERIC)\b(?!\s+FLOAT)", "$1 FLOAT", I);
             // A foreign key added to a table (ALTER TABLE t WITH CHECK ADD CONSTRAINT f FOREIGN KEY (c) REFERENCES r (ID)) and its

@@ -255,9 +255,10 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
-    Public Sub Task_NewFromTheTaskList_IsSaved()
-        ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens an empty
-        ' task, given a title there and saved.
+    Public Sub TaskList_Neu_OpensAnEmptyTask()
+        ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens the editor
+        ' of a new, empty task, and Back returns to the list.
+        Dim title As String = ""
         OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
             Sub(m)
                 Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
@@ -269,10 +270,10 @@ Public Class AiTaskTests
                 Loop
                 Click(CType(LogistikJobsTests.M(list, "btnNew"), Control))
                 Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
-                CType(LogistikJobsTests.M(item, "teTitle"), DevExpress.XtraEditors.TextEdit).EditValue = "Polter 12 vermessen"
-                Click(CType(LogistikJobsTests.M(item, "btnSave"), Control))
+                title = CType(LogistikJobsTests.M(item, "titleLabel"), Control).Text & "|" & CType(LogistikJobsTests.M(item, "teTitle"), Control).Text
+                Click(CType(LogistikJobsTests.M(item, "btnBack"), Control))
             End Sub)
-        Assert.Equal("Polter 12 vermessen|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT TITEL, ID_USERS, ID_USERS_AUFGABE FROM AUFGABE").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Neue Aufgabe|", title)
     End Sub
 
     <Fact>

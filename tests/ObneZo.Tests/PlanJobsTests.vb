@@ -375,8 +375,9 @@ Public Class PlanJobsTests
     End Sub
 
     ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
-    ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field).</summary>
-    Private Sub NewObjectType()
+    ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field, or
+    ''' pTyped typed there).</summary>
+    Private Sub NewObjectType(Optional pTyped As String = Nothing)
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
@@ -396,9 +397,14 @@ Public Class PlanJobsTests
                                                    Click(f, "bbiNeu")
                                                    M(f, "uctFieldNameLogic").Value = "Hoehe"
                                                    M(f, "uctFieldNamePhysical").Value = "HOEHE"
-                                                   GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("uctDataType_ValuePressCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
-                                                   Assert.Equal("INT", M(f, "uctDataType").Value)
+                                                   If pTyped Is Nothing Then
+                                                       GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("uctDataType_ValuePressCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                                                       Assert.Equal("INT", M(f, "uctDataType").Value)
+                                                   Else
+                                                       M(f, "uctDataType").Value = pTyped
+                                                   End If
                                                    Click(f, "bbiSpeichern")
+                                                   If pTyped IsNot Nothing Then Click(f, "bbiAbbrechen")
                                                End Sub)
         pick.Dispose()
     End Sub
@@ -443,6 +449,13 @@ Public Class PlanJobsTests
                                     End Sub)
         Assert.Contains("FE-GL-49", Messages())
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GTO_HOCHSTAND").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_A_GEO_TYP_OBJECT_AFieldOfAnUnknownDataType_IsRefused()
+        NewObjectType("INTT")
+        Assert.Contains("FE-GO-05", Messages())
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GEO_TYP_OBJECT_FIELD WHERE FIELD_NAME_PHYSICAL = N'HOEHE'").Rows.Count)
     End Sub
 
     <Fact>

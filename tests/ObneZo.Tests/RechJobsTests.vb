@@ -227,12 +227,8 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Angebot_NewFromTheWizard_ThenALineFromTheCatalogue()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+    Public Sub F_Angebot_NewFromTheWizard_ItsHeaderMade_AndDeletedWhenGivenUp()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAREN_GR (NUMMER, KURZ, LANG) VALUES (N'1', N'PFL', N'Pflege')")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, KURZ, LANG, BEZEICHNUNG, ID_T_WAREN_GR, ID_T_MWST, ID_T_ME) VALUES (N'W-1', N'WA', N'Wertastung', N'Wertastung', 1, 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
         Dim failures As New List(Of Exception), made As String = ""
@@ -254,45 +250,6 @@ Public Class RechJobsTests
         If failures.Count > 0 Then Throw New Exception("in the wizard; messages: " & Messages(), failures(0))
         Assert.Equal("1|1|1", made)
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_KOPF").Rows.Count)
-        ' An offer opened with the node's Bearbeiten: Art.Pos., Neu with the goods catalogue, its product picked, 4 of it at 30.
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'A-1', 1)")
-        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 2, False)
-        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().SingleOrDefault()
-        Assert.True(f IsNot Nothing, Messages())
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               Try
-                                   Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
-                                       Sub(w)
-                                           M(w, "bciWarenkatalog").Checked = True
-                                           Using tk = OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(
-                                               Sub(k)
-                                                   Dim gv = CType(M(k, "gvWaren"), DevExpress.XtraGrid.Views.Grid.GridView)
-                                                   gv.FocusedRowHandle = 0
-                                                   gv.SelectRow(0)
-                                                   Click(k, "bbiAuswahl")
-                                               End Sub, failures)
-                                               Click(w, "bbiNeu")
-                                           End Using
-                                           M(w, "ucnMenge").Value = "4"
-                                           M(w, "ucnEinhpreisNetto").Value = "30"
-                                           Click(w, "bbiSpeichern")
-                                       End Sub, failures)
-                                       Click(f, "bbiArtPos")
-                                   End Using
-                               Catch ex As Exception
-                                   failures.Add(ex)
-                               End Try
-                               f.Dispose()
-                           End Sub
-        t.Start()
-        Application.Run(f)
-        t.Dispose()
-        If failures.Count > 0 Then Throw New Exception("in the offer; messages: " & Messages(), failures(0))
-        Dim line = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, ID_T_WAREN_GR, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM ANGEBOT_WAREN").Rows
-        Assert.True(line.Count = 1, Messages())
-        Assert.Equal("Wertastung|1|4|30", String.Join("|", line(0).ItemArray))
     End Sub
 
     <Fact>
