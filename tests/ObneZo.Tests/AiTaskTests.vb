@@ -255,6 +255,28 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
+    Public Sub TaskList_Neu_OpensAnEmptyTask()
+        ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens the editor
+        ' of a new, empty task, and Back returns to the list.
+        Dim title As String = ""
+        OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
+            Sub(m)
+                Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
+                Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(15)
+                Do While list Is Nothing AndAlso Now < until ' the list follows the logo shown first
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                    list = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeListView)().FirstOrDefault()
+                Loop
+                Click(CType(LogistikJobsTests.M(list, "btnNew"), Control))
+                Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
+                title = CType(LogistikJobsTests.M(item, "titleLabel"), Control).Text & "|" & CType(LogistikJobsTests.M(item, "teTitle"), Control).Text
+                Click(CType(LogistikJobsTests.M(item, "btnBack"), Control))
+            End Sub)
+        Assert.Equal("Neue Aufgabe|", title)
+    End Sub
+
+    <Fact>
     Public Sub Message_Sent_IsInTheOtherUsersInbox_AndReadThere()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
         Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))

@@ -227,6 +227,32 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Angebot_NewFromTheWizard_ItsHeaderMade_AndDeletedWhenGivenUp()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
+        Dim failures As New List(Of Exception), made As String = ""
+        ' The node's Neu: the wizard's first tile, Next: the new header with its free fields' row; closed, the user's Yes
+        ' deletes it again.
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            Using tm = OnDialog(Of Global.ObneZo.F_VermWizzard)(
+                Sub(w)
+                    CType(M(w.CurrentControl, "tg"), DevExpress.XtraEditors.TileGroup).Items(0).PerformItemClick()
+                    CType(LogistikJobsTests.M(M(w, "nbNext"), "Button"), Button).PerformClick()
+                    made = String.Join("|", DorlaVex.C_Data.Table("SELECT ANGEBOT_KOPF.ID_ACL, ANGEBOT_KOPF.ID_T_KAT_ADRESS, ANGEBOT_KOPF_FREE.ID FROM ANGEBOT_KOPF INNER JOIN ANGEBOT_KOPF_FREE ON ANGEBOT_KOPF_FREE.ID_ANGEBOT_KOPF = ANGEBOT_KOPF.ID").Rows.Cast(Of DataRow).Single().ItemArray)
+                End Sub, failures)
+                Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "ANGEBOTFA_KUNDE", 0)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        If failures.Count > 0 Then Throw New Exception("in the wizard; messages: " & Messages(), failures(0))
+        Assert.Equal("1|1|1", made)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_KOPF").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Storno_ReleasedInvoice_TheCancellationDocumentIsWritten()
         LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar ' the documents are kept in the database
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
