@@ -10,7 +10,7 @@ CREATE TABLE ADR_BEITRAEGE (
     FIXBEITRAG DECIMAL(18,4) NULL,
     FLACHE DECIMAL(18,4) NULL,
     WEITERE DECIMAL(18,4) NULL,
-    ANGEFANGENE BIT NULL,
+    ANGEFANGENE BIT NULL DEFAULT 0,
     FLACHENBEIRTRAG DECIMAL(18,4) NULL,
     MIN_BEITRAG DECIMAL(18,4) NULL,
     ID_USERS INT NULL,
@@ -31,9 +31,9 @@ CREATE TABLE ADR_GEBUHREN_FBG (
 GO
 -- F_Adresse_Suchen (the address search of the address pickers): the search list's forest-owner columns
 -- (027 C_Gen_ADR columns 59 and 60, read from ADR).
-ALTER TABLE ADR ADD IST_BANKEINZUG_BEITRAG BIT NULL
+ALTER TABLE ADR ADD IST_BANKEINZUG_BEITRAG BIT NULL DEFAULT 0
 GO
-ALTER TABLE ADR ADD IST_RECHNUNG_BEITRAG BIT NULL
+ALTER TABLE ADR ADD IST_RECHNUNG_BEITRAG BIT NULL DEFAULT 0
 GO
 -- F_WEB_Benutzer (the web and app users of an address, from the address tab's bbiWebBenutzer): the columns its grid
 -- shows and its save writes (the password as an Argon2 hash with its version).

@@ -16,6 +16,11 @@ Public Class F_A_MasterTable
         Return Run(pReadOnly, TableName, TableCaption(TableName))
     End Function
 
+    ''' <summary>A free table's form: pNr is the number of its free table (TSM_HAG_FREE_1, ...).</summary>
+    Public Overloads Function Run(ByVal pNr As Integer, ByVal pReadOnly As Boolean) As Boolean
+        Return Run(pReadOnly, TableName & "_" & pNr, TableCaption(TableName & "_" & pNr))
+    End Function
+
     Public Shared Function TableCaption(ByVal pTblName As String) As String
         Dim lists As New List(Of List(Of CalbeTra.MyList)) From {
             JaldeRio.C_SqlDataSource.GetTabele(), JaldeRio.C_SqlDataSource.GetTabeleSteh(),
@@ -43,7 +48,7 @@ Public Class F_A_TSM_GKLG_FREE
     Inherits F_A_MasterTable
     Protected Overrides ReadOnly Property TableName As String
         Get
-            Return "TSM_GKLG_FREE_1"
+            Return "TSM_GKLG_FREE"
         End Get
     End Property
 End Class
@@ -70,7 +75,7 @@ Public Class F_A_TSM_HAG_FREE
     Inherits F_A_MasterTable
     Protected Overrides ReadOnly Property TableName As String
         Get
-            Return "TSM_HAG_FREE_1"
+            Return "TSM_HAG_FREE"
         End Get
     End Property
 End Class
@@ -97,7 +102,7 @@ Public Class F_A_TSM_HSG_FREE
     Inherits F_A_MasterTable
     Protected Overrides ReadOnly Property TableName As String
         Get
-            Return "TSM_HSG_FREE_1"
+            Return "TSM_HSG_FREE"
         End Get
     End Property
 End Class

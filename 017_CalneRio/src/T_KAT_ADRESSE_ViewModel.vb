@@ -247,7 +247,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
     ''' </summary>
     Public Overridable Property Field_IST_BAHN As Boolean
         Get
-            Return SelectedItem?.ID_T_BAHN_KAT.HasValue
+            Return If(SelectedItem?.ID_T_BAHN_KAT.HasValue, False)
         End Get
         Set(value As Boolean)
             ' When checked, an existing category is kept. Otherwise the first entry of the help

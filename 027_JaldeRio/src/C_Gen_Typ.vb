@@ -294,7 +294,7 @@ Public Class C_Gen_Typ
 
             ' The constant value "TBL" is not in this list, so it falls through to the prefix
             ' checks and returns "".
-            Case "TABELLE_KLR", "TABELLE_FOERDER", "TABELLE_FBW", "TABELLE_OBRINO", "TABELLE_ELD", "TABELLE", "SP_TABELLE"
+            Case "TABELLE_KLR", "TABELLE_FOERDER", "TABELLE_FBW", "TABELLE_OBRINO", "TABELLE_ELD", "TABELLE", "SP_TABELLE", "STEH_TABELLE"
                 'Tabellen-Generator
                 Return GenTabelle
 

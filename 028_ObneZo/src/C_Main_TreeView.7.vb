@@ -593,9 +593,7 @@ Partial Public Class C_Main_TreeView
                                 ' becomes "017" and then 17. For the positive IDs listed here, lID
                                 ' always equals SelID.
                                 lID = CInt("0" & SelID)
-                                ' The first entry whose Tag equals lID wins; a later entry with
-                                ' the same Tag is never reached.
-                                Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.Tag = lID).FirstOrDefault
+                                Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.ID = lID).FirstOrDefault
                                 ' When the table list has no entry for this ID, the method returns
                                 ' False before any form is created.
                                 If IsNothing(fromArray) Then
@@ -769,7 +767,7 @@ Partial Public Class C_Main_TreeView
                 ' table here than under TABELLE.
                 Dim tmp As List(Of CalbeTra.MyList) = WfpNGgen.C_Gen.GetTabeleEldatSmart()
                 lID = CInt("0" & SelID)
-                Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.Tag = lID).FirstOrDefault
+                Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.ID = lID).FirstOrDefault
                 If IsNothing(fromArray) Then
                     Return False
                 End If
@@ -792,7 +790,7 @@ Partial Public Class C_Main_TreeView
                         Dim lID As Integer
                         Dim tmp As List(Of CalbeTra.MyList) = WfpNGgen.C_Gen.GetTabelePlanung_FBW()
                         lID = CInt("0" & SelID)
-                        Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.Tag = lID).FirstOrDefault
+                        Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.ID = lID).FirstOrDefault
                         If IsNothing(fromArray) Then
                             Return False
                         End If
@@ -863,7 +861,7 @@ Partial Public Class C_Main_TreeView
                         Dim lID As Integer
                         Dim tmp As List(Of CalbeTra.MyList) = WfpNGgen.C_Gen.GetTabelePlanung_OBRINO()
                         lID = CInt("0" & SelID)
-                        Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.Tag = lID).FirstOrDefault
+                        Dim fromArray = tmp.Select(Function(t) t).Where(Function(t) t.ID = lID).FirstOrDefault
                         If IsNothing(fromArray) Then
                             Return False
                         End If

@@ -1,0 +1,2 @@
+-- wfp_T_GESCHAEFTSFALL_SEL: the business cases of the master table form (F_A_T_GESCHAEFTSFALL).
+SELECT * FROM T_GESCHAEFTSFALL ORDER BY LDNR, KURZ
