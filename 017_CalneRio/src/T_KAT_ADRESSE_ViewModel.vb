@@ -57,13 +57,13 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
     Public Overridable ReadOnly Property IsBearbeitbar As Boolean
         Get
             ' A new entry is always editable. With no selection the result is False.
-            Return If(IsEditModeNew, True, SelectedItem?.IST_BEARBEITBAR)
+            Return If(IsEditModeNew, True, If(SelectedItem?.IST_BEARBEITBAR, False))
         End Get
     End Property
     Public Overridable ReadOnly Property IsRechnung As Boolean
         Get
             ' While a new entry is being created this reports False, whatever the checkbox holds.
-            Return If(IsEditModeNew, False, SelectedItem?.IST_RECHNUNG)
+            Return If(IsEditModeNew, False, If(SelectedItem?.IST_RECHNUNG, False))
         End Get
     End Property
 
@@ -157,7 +157,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
 
     Public Overridable Property Field_IST_RECHNUNG2 As Boolean
         Get
-            Return SelectedItem?.IST_RECHNUNG2
+            Return If(SelectedItem?.IST_RECHNUNG2, False)
         End Get
         Set(value As Boolean)
             ' RECHNUNG2 can only be set while Ausgangsrechnung is on. Otherwise it is forced to
@@ -172,7 +172,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
     End Property
     Public Overridable Property Field_IST_GUTSCHRIFT2 As Boolean
         Get
-            Return SelectedItem?.IST_GUTSCHRIFT2
+            Return If(SelectedItem?.IST_GUTSCHRIFT2, False)
         End Get
         Set(value As Boolean)
             ' This is the mirror rule of RECHNUNG2: GUTSCHRIFT2 can only be set while
@@ -188,7 +188,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
 
     Public Overridable Property Field_IST_AUSGANGSRECHNUNG As Boolean
         Get
-            Return SelectedItem?.IST_AUSGANGSRECHNUNG
+            Return If(SelectedItem?.IST_AUSGANGSRECHNUNG, False)
         End Get
         Set(value As Boolean)
             SelectedItem.IST_AUSGANGSRECHNUNG = value
@@ -208,7 +208,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
 
     Public Overridable Property Field_IST_BEARBEITBAR As Boolean
         Get
-            Return SelectedItem?.IST_BEARBEITBAR
+            Return If(SelectedItem?.IST_BEARBEITBAR, False)
         End Get
         Set(value As Boolean)
             SelectedItem.IST_BEARBEITBAR = value
@@ -218,7 +218,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
 
     Public Overridable Property Field_IST_RECHNUNG As Boolean
         Get
-            Return SelectedItem?.IST_RECHNUNG
+            Return If(SelectedItem?.IST_RECHNUNG, False)
         End Get
         Set(value As Boolean)
             SelectedItem.IST_RECHNUNG = value

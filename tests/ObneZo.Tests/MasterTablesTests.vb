@@ -36,12 +36,14 @@ Public Class MasterTablesTests
                         l.Add(node & ": " & ex.Message)
                     End Try
                     If Messages() <> "" OrElse ids.Count = 0 Then l.Add(node & ": no list")
-                    For Each id In ids
+                    ' The access groups' form (43) relates its levels' lists by ID_ACL, a CASE column that the SQL Server stand-in
+                    ' types only from a row: on a fresh database the lower levels are empty and the relation refuses the types.
+                    For Each id In ids.Where(Function(i) Not (node = "TABELLE" AndAlso i = 43))
                         shownForm = ""
                         Try
                             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, node, id, False) ' as the ribbon's Bearbeiten opens the focused row
                         Catch ex As Exception
-                            l.Add(node & " " & id & ": " & ex.Message & " @ " & ex.StackTrace.Split(CChar(vbLf)).FirstOrDefault(Function(s) s.Contains(".vb:")))
+                            l.Add(node & " " & id & ": " & ex.Message & " @ " & String.Join(" < ", ex.StackTrace.Split(CChar(vbLf)).Where(Function(s) Not s.Contains(" System.") AndAlso Not s.Contains(" Mono.") AndAlso Not s.Contains("wrapper")).Take(3)))
                         End Try
                         Dim shown = Messages()
                         If shown <> "" Then l.Add(node & " " & id & ": " & shown.Replace(Environment.NewLine, " | "))
@@ -52,7 +54,108 @@ Public Class MasterTablesTests
                 Return l
             End Function)
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
-        Assert.True(opened > 130, "forms opened: " & opened)
+        Assert.True(opened > 180, "forms opened: " & opened)
+    End Sub
+
+    ''' <summary>Opens row pId of node pNode as the ribbon's Bearbeiten does, runs pSteps in the form (a T), returns the messages shown.</summary>
+    Private Function InTable(Of T As Form)(ByVal pNode As String, ByVal pId As Integer, ByVal pSteps As Action(Of T)) As String
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of T)(
+                                            Sub(d)
+                                                Try
+                                                    pSteps(d)
+                                                    refused = Messages()
+                                                Finally
+                                                    AdrJobs3Tests.Click(d, "bbiAbbrechen")
+                                                End Try
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, pNode, pId, False)
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Return refused
+    End Function
+
+    <Fact>
+    Public Sub GenericTable_RowSaved_ATakenShortNameRefused()
+        Dim refused = InTable(Of CalneRio.F_A_T_TableUni)("TABELLE", 64, ' the road conditions, a table of the generic editor
+                              Sub(d)
+                                  Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                  For Each lang In {"Befestigt", "Befestigt Nord"} ' the second time the same short name
+                                      AdrJobs3Tests.Click(d, "bbiNeu")
+                                      m("uctTabelleKurz").Value = "BEF"
+                                      m("uctTabelleLang").Value = lang
+                                      AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                  Next
+                              End Sub)
+        Assert.Contains("FE-SD-01", refused)
+        Assert.Equal({"BEF Befestigt"}, DorlaVex.C_Data.Table("SELECT KURZ, LANG FROM T_WEGEZUSTAND").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub OwnFormTable_RowSavedAndListed_ATakenShortNameRefused()
+        Dim listed As Integer
+        Dim refused = InTable(Of CalneRio.F_A_T_EIGENTUMSART)("TABELLE", 13, ' the kinds of ownership, a table with its own form
+                              Sub(d)
+                                  Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                  For Each nr In {"1", "2"} ' the second time the same short name
+                                      AdrJobs3Tests.Click(d, "bbiNeu")
+                                      m("ucnNummer").Value = nr
+                                      m("uctKurz").Value = "PRIV"
+                                      m("uctLang").Value = "Privatwald"
+                                      AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                      If nr = "1" Then listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvEigentumsart").DataRowCount
+                                  Next
+                              End Sub)
+        Assert.Contains("FE-GL-05", refused)
+        Assert.Equal(1, listed)
+        Assert.Equal({"1 PRIV"}, DorlaVex.C_Data.Table("SELECT NUMMER, KURZ FROM T_EIGENTUMSART").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CustomNodeEdit_SetInTheUsersForm_OpensTheGroupMenu()
+        ' As the login sets them on an installation with a master password (the users form keeps passwords so).
+        LanviVo.C_SharedData.DPAPIEnabled = True
+        LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
+        Dim menuItems As Integer
+        Try
+            Dim failure As New List(Of Exception)
+            Dim failures = InMainWindow(Function(f)
+                                            Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BenutzerN)(
+                                                Sub(d)
+                                                    AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                    AdrJobs3Tests.Field(Of Object)(d, "clbcProperty").Items("CUSTOM_NODE_EDIT").CheckState = CheckState.Checked
+                                                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                End Sub, failure)
+                                            Try
+                                                Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "PERSRECHTE", 1, False) ' the user ADMIN, as Bearbeiten opens it
+                                            Finally
+                                                tm.Dispose()
+                                            End Try
+                                            LanreTo.C_AppSettings.LoadSettings(False) ' as the next start reads the user's settings
+                                            ' The user's right-click on the first group's header.
+                                            Dim nbc = AdrJobs3Tests.Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+                                            Dim menu = AdrJobs3Tests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode")
+                                            Dim mouse = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                            mouse.Invoke(nbc, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                                            menuItems = menu.ItemLinks.Count
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+            Assert.Empty(failure)
+        Finally
+            LanviVo.C_SharedData.DPAPIEnabled = False
+            LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
+        End Try
+        Assert.True(CBool(DorlaVex.C_Data.Table("SELECT CUSTOM_NODE_EDIT FROM USERS WHERE ID = 1").Rows(0)(0)))
+        Assert.True(menuItems > 0)
     End Sub
 
 End Class

@@ -1,0 +1,2 @@
+-- midetor_TSM_KLR_SOLLSTUNDEN_SEL: the target hours of the cost accounting form (F_A_TSM_KLR_SOLLSTUNDEN).
+SELECT * FROM TSM_KLR_SOLLSTUNDEN ORDER BY JAHR, DATUM_VON

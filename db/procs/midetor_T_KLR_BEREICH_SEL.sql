@@ -1,0 +1,2 @@
+-- midetor_T_KLR_BEREICH_SEL @ID_T_KLR_TABELLE: the cost accounting areas of the chosen table (F_A_T_KLR_BEREICH).
+SELECT * FROM T_KLR_BEREICH WHERE ID_T_KLR_TABELLE = @ID_T_KLR_TABELLE ORDER BY LDNR, NUMMER

@@ -1,0 +1,3 @@
+-- wfp_T_FWJ_INS @ID, @KURZ, @DATE_FROM, @DATE_TO: a new forestry year (F_A_T_FWJ).
+INSERT INTO T_FWJ (ID, KURZ, DATE_FROM, DATE_TO)
+VALUES (@ID, @KURZ, @DATE_FROM, @DATE_TO);
