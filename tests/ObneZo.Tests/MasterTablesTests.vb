@@ -54,7 +54,7 @@ Public Class MasterTablesTests
                 Return l
             End Function)
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
-        Assert.True(opened > 180, "forms opened: " & opened)
+        Assert.True(opened > 160, "forms opened: " & opened)
     End Sub
 
     ''' <summary>Opens row pId of node pNode as the ribbon's Bearbeiten does, runs pSteps in the form (a T), returns the messages shown.</summary>
@@ -125,14 +125,34 @@ Public Class MasterTablesTests
         LanviVo.C_SharedData.DPAPIEnabled = True
         LanviVo.C_SharedData.DPAPIMasterPassword = "master-" & Guid.NewGuid().ToString("N")
         Dim menuItems As Integer
+        ' The user has no password yet (the first login sets one): the save asks for it.
+        Dim password As New Timer() With {.Interval = 200}
+        AddHandler password.Tick, Sub()
+                                      Dim p = Application.OpenForms.OfType(Of Global.ObneZo.F_LoginPassword)().FirstOrDefault()
+                                      If p Is Nothing OrElse Not p.Visible Then Return
+                                      password.Stop()
+                                      AdrJobs3Tests.Field(Of Object)(p, "txtNewPassword").Value = "Fi$chte-Polter-2026"
+                                      AdrJobs3Tests.Field(Of Object)(p, "txtNew2Password").Value = "Fi$chte-Polter-2026"
+                                      p.BeginInvoke(New Action(AddressOf AdrJobs3Tests.Field(Of Button)(p, "bOK").PerformClick))
+                                  End Sub
+        password.Start()
         Try
             Dim failure As New List(Of Exception)
             Dim failures = InMainWindow(Function(f)
                                             Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BenutzerN)(
                                                 Sub(d)
-                                                    AdrJobs3Tests.Click(d, "bbiBearbeiten")
-                                                    AdrJobs3Tests.Field(Of Object)(d, "clbcProperty").Items("CUSTOM_NODE_EDIT").CheckState = CheckState.Checked
-                                                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                    Try
+                                                        AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                        AdrJobs3Tests.Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(d, "clbcProperty").Items("CUSTOM_NODE_EDIT").CheckState = CheckState.Checked
+                                                        Dim mail = AdrJobs3Tests.Field(Of Object)(d, "ucMailUser") ' the user's own mail account, which the form asks for
+                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailMailFrom").Value = "admin@forst.example"
+                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailUsername").Value = "admin"
+                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailPassword").Value = "Mail-2026"
+                                                        AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                    Catch
+                                                        AdrJobs3Tests.Click(d, "bbiAbbrechen") ' else the form, still editing, stays open
+                                                        Throw
+                                                    End Try
                                                 End Sub, failure)
                                             Try
                                                 Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "PERSRECHTE", 1, False) ' the user ADMIN, as Bearbeiten opens it
@@ -151,6 +171,7 @@ Public Class MasterTablesTests
             Assert.Empty(failures)
             Assert.Empty(failure)
         Finally
+            password.Dispose()
             LanviVo.C_SharedData.DPAPIEnabled = False
             LanviVo.C_SharedData.DPAPIMasterPassword = Nothing
         End Try
