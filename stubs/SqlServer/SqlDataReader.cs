@@ -38,7 +38,7 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => _r.GetDecimal(ordinal);
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
+        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) || CaseOfInts(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -65,6 +65,36 @@ namespace Microsoft.Data.SqlClient
         // integers for its INTEGER (identity) columns and for expressions: those read as Int32 here, a declared BIGINT stays Int64.
         private bool Narrow(int ordinal) =>
             _r.GetFieldType(ordinal) == typeof(long) && !string.Equals(_r.GetDataTypeName(ordinal), "BIGINT", StringComparison.OrdinalIgnoreCase);
+        // SQL Server types a CASE by its results; SQLite types an expression only from a row: in an empty result, a CASE ... END
+        // [AS] name (or a column x AS name naming one) whose results are NULL or INT columns of the query's tables reads as int.
+        private bool CaseOfInts(int ordinal)
+        {
+            if (_r.GetFieldType(ordinal) != typeof(object)) return false;
+            string text = _cmd.CommandText ?? "", name = Regex.Escape(_r.GetName(ordinal));
+            Match alias = Regex.Match(text, @"\b(\w+)\s+AS\s+" + name + @"\b", RegexOptions.IgnoreCase);
+            string source = alias.Success ? Regex.Escape(alias.Groups[1].Value) : name;
+            Match c = Regex.Match(text, @"\bCASE\b((?:(?!\bCASE\b).)*?)\bEND\s*\)?\s*(?:AS\s+)?(?:" + source + "|" + name + @")\b", RegexOptions.IgnoreCase | RegexOptions.Singleline);
+            if (!c.Success) return false;
+            var tables = new List<string>();
+            foreach (Match t in Regex.Matches(text, @"\b(?:FROM|JOIN)\s+(\w+)", RegexOptions.IgnoreCase)) tables.Add(t.Groups[1].Value);
+            bool any = false;
+            foreach (Match r in Regex.Matches(c.Groups[1].Value, @"\b(?:THEN|ELSE)\s+(?:\w+\.)?(\w+)", RegexOptions.IgnoreCase))
+            {
+                if (r.Groups[1].Value.Equals("NULL", StringComparison.OrdinalIgnoreCase)) continue;
+                bool isInt = false;
+                foreach (string t in tables)
+                    using (var q = _cmd.Connection.CreateCommand())
+                    {
+                        q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) LIKE '%INT%'";
+                        q.Parameters.AddWithValue("@t", t);
+                        q.Parameters.AddWithValue("@c", r.Groups[1].Value);
+                        if (q.ExecuteScalar() != null) { isInt = true; break; }
+                    }
+                if (!isInt) return false;
+                any = true;
+            }
+            return any;
+        }
         // SQL Server reads an expression over DECIMAL columns or with a decimal literal (CASE ... THEN 0.01, SUM(col), col * 2) as
         // numeric (Decimal); SQLite gives a REAL for it: an expression's (undeclared) column of REAL reads as Decimal here. A
         // declared FLOAT or REAL column stays as it is. CAST(... AS NUMERIC|DECIMAL) [AS] name reads as Decimal, whole numbers too.

@@ -36,9 +36,7 @@ Public Class MasterTablesTests
                         l.Add(node & ": " & ex.Message)
                     End Try
                     If Messages() <> "" OrElse ids.Count = 0 Then l.Add(node & ": no list")
-                    ' The access groups' form (43) relates its levels' lists by ID_ACL, a CASE column that the SQL Server stand-in
-                    ' types only from a row: on a fresh database the lower levels are empty and the relation refuses the types.
-                    For Each id In ids.Where(Function(i) Not (node = "TABELLE" AndAlso i = 43))
+                    For Each id In ids
                         shownForm = ""
                         Try
                             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, node, id, False) ' as the ribbon's Bearbeiten opens the focused row
