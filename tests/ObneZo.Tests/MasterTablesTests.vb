@@ -27,7 +27,7 @@ Public Class MasterTablesTests
                                             Next
                                         End Sub
                 closer.Start()
-                For Each node In {"TABELLE", "SP_TABELLE", "STEH_TABELLE", "TABELLE_KLR", "TABELLE_ELD", "TABELLE_FBW"}
+                For Each node In {"TABELLE", "SP_TABELLE", "STEH_TABELLE", "TABELLE_KLR", "TABELLE_ELD", "TABELLE_FBW", "TABELLE_OBRINO", "TABELLE_FOERDER"}
                     Dim ids As New List(Of Integer)
                     Try
                         ImportJobsTests.FocusNode(f, node)
@@ -48,7 +48,7 @@ Public Class MasterTablesTests
                         If shownForm = "" Then l.Add(node & " " & id & ": no form") Else opened += 1
                     Next
                 Next
-                closer.Stop()
+                closer.Dispose()
                 Return l
             End Function)
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
