@@ -168,7 +168,7 @@ Public Class AddressPlanJobsTests
                                         ImportJobsTests.ReadIn(f, file)
                                         Dim fi = Application.OpenForms.OfType(Of Global.ObneZo.F_Import_WFP)().Single()
                                         Try
-                                            CType(LogistikJobsTests.M(fi, "gvImpFile"), DevExpress.XtraGrid.Views.Grid.GridView).SetRowCellValue(0, "ZIEL", New String("W"c, 51))
+                                            LogistikJobsTests.TypeInCell(CType(LogistikJobsTests.M(fi, "gvImpFile"), DevExpress.XtraGrid.Views.Grid.GridView), 0, "ZIEL", New String("W"c, 51))
                                             LogistikJobsTests.Click(fi, "bbiImport")
                                             Application.DoEvents()
                                             shown = Messages()

@@ -275,8 +275,10 @@ Public Class AdrJobs2Tests
                                        If s Is Nothing Then Exit Sub
                                        t.Stop()
                                        Try
+                                           ' Ctrl+F in the grid (the window sends it as it is shown) opens the find panel.
                                            Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(s, "gvAdresse")
-                                           gv.FindFilterText = "tanne"
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gv.GridControl, {New KeyEventArgs(Keys.Control Or Keys.F)})
+                                           gv.GridControl.Controls.OfType(Of Panel)().Single().Controls.OfType(Of TextBox)().Single().Text = "tanne"
                                            found = gv.DataRowCount & ":" & CType(gv.GetRow(gv.FocusedRowHandle), CalneRio.AddressItemSuchen).NAME
                                            Click(s, "bbiAuswahl")
                                        Catch ex As Exception

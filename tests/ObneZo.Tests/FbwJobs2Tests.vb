@@ -122,9 +122,9 @@ Public Class FbwJobs2Tests
     Private Shared Sub NewProduct(k As Object, pNhm As String, pText As String, pKg As Object)
         Dim gv = CType(M(k, "gvProdukt"), DevExpress.XtraGrid.Views.Grid.GridView)
         gv.AddNewRow()
-        gv.SetRowCellValue(gv.FocusedRowHandle, "NHM_NUMMER", pNhm)
-        gv.SetRowCellValue(gv.FocusedRowHandle, "BESCHREIBUNG", pText)
-        gv.SetRowCellValue(gv.FocusedRowHandle, "MASSE_KG", pKg)
+        LogistikJobsTests.TypeInCell(gv, gv.FocusedRowHandle, "NHM_NUMMER", pNhm)
+        LogistikJobsTests.TypeInCell(gv, gv.FocusedRowHandle, "BESCHREIBUNG", pText)
+        LogistikJobsTests.TypeInCell(gv, gv.FocusedRowHandle, "MASSE_KG", Convert.ToString(pKg))
     End Sub
 
     <Fact>

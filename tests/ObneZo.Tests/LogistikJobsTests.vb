@@ -46,6 +46,20 @@ Public Class LogistikJobsTests
         CType(M(o, n), DevExpress.XtraBars.BarItem).PerformClick()
     End Sub
 
+    ''' <summary>A click on the cell of the grid view's row and field: it opens the column's editor, or ticks a check cell.</summary>
+    Friend Shared Sub ClickCell(gv As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, field As String)
+        gv.FocusedRowHandle = row
+        gv.FocusedColumn = gv.Columns.ColumnByFieldName(field)
+        gv.ShowEditor()
+    End Sub
+
+    ''' <summary>Text typed into a cell as a user does: the cell clicked, the text typed into its editor, the cell left.</summary>
+    Friend Shared Sub TypeInCell(gv As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer, field As String, text As String)
+        ClickCell(gv, row, field)
+        gv.ActiveEditor.Text = text
+        gv.CloseEditor()
+    End Sub
+
     ''' <summary>The main window's Neu (pId 0) or Bearbeiten on pNode; pStep runs on the opened form of type T once it is shown.</summary>
     Private Sub InNode(Of T As Form)(ByVal pNode As String, ByVal pId As Integer, ByVal pStep As Action(Of T))
         InMain(Of T)(Sub(main)
@@ -387,13 +401,13 @@ Public Class LogistikJobsTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0) VALUES (N'NORD', N'2', N'Forstbetrieb Nord', 0, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_USERS_ACL (ID_USERS, ID_ACL) VALUES (1, 2)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, ID_ACL_ORG, IST_VORLAGE) VALUES (N'BM-001', 1, 0), (N'BM-002', 1, 0), (N'BM-003', 1, 0)")
-        ' The organisation asked for: NORD.
+        ' The organisation asked for: NORD, typed into the list.
         Dim tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
                                 Dim box = Application.OpenForms.OfType(Of DevExpress.XtraEditors.XtraInputBoxForm)().FirstOrDefault()
                                 If box Is Nothing Then Exit Sub
                                 tm.Stop()
-                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().EditValue = 2
+                                box.Controls.Find("EDITCONTROL", True).OfType(Of DevExpress.XtraEditors.BaseEdit)().Single().Text = "NORD"
                                 box.DialogResult = DialogResult.OK
                             End Sub
         tm.Start()

@@ -224,8 +224,8 @@ Public Class AppConfigJobsTests
                                         For Each n In {"Revier Nord", "Revier Nord"}
                                             LogistikJobsTests.M(c, "bbiNeu").PerformClick()
                                             LogistikJobsTests.M(c, "uctName").Value = n
-                                            Dim users = CType(CType(LogistikJobsTests.M(c, "gcUsers"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
-                                            users.Select("ID = 1")(0)("CHCK") = True
+                                            Dim users = CType(LogistikJobsTests.M(c, "gvUsers"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                            LogistikJobsTests.ClickCell(users, users.LocateByValue("ID", 1), "CHCK")
                                             LogistikJobsTests.M(c, "bbiSpeichern").PerformClick()
                                         Next
                                         c.Close()

@@ -176,8 +176,8 @@ Public Class PlanJobsTests
                                 Sub(k)
                                     For Each times In {({7, 16}), ({9, 8})}
                                         Click(k, "bbiNeu")
-                                        M(k, "teKommen").EditValue = New Date(2026, 1, 1, times(0), 0, 0)
-                                        M(k, "teGehen").EditValue = New Date(2026, 1, 1, times(1), 30, 0)
+                                        M(k, "teKommen").Text = times(0).ToString("00") & ":00"
+                                        M(k, "teGehen").Text = times(1).ToString("00") & ":30"
                                         GetType(Global.ObneZo.F_Zeit_Komm_Gehen).GetMethod("teGehen_LostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(k, {Nothing, Nothing})
                                         Click(k, "bbiSpeichern")
                                     Next
@@ -208,10 +208,10 @@ Public Class PlanJobsTests
             Sub(f)
                 M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
                 Click(f, "bbiNeu")
-                ' The count lists the expected stock (10); 7 are counted.
+                ' The count lists the expected stock (10); 7 are counted, typed into the cell.
                 Dim gv = M(f, "gvInventur")
                 Assert.Equal(10D, CDec(gv.GetRowCellValue(0, "MENGE")))
-                gv.SetRowCellValue(0, "MENGE", 7D)
+                LogistikJobsTests.TypeInCell(gv, 0, "MENGE", "7")
                 Click(f, "bbiSpeichern")
             End Sub)
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM LAGERINVENTUR_KOPF WHERE ID_T_LAGER = 1").Rows.Count)

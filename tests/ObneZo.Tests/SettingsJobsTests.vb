@@ -138,7 +138,8 @@ Public Class SettingsJobsTests
     ''' <summary>In F_Selection: the field "Ort" (the address generator's column 12), "=", "Bonn", inserted as a criterion.</summary>
     Private Shared Sub CriterionOrtBonn(ByVal d As Form)
         Dim cbe = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeFeldauswahl")
-        cbe.SelectedIndex = Enumerable.Range(0, cbe.Properties.Items.Count).First(Function(i) CInt(cbe.Properties.Items(i).ID) = 12)
+        ' The field's name typed into the list.
+        cbe.Text = cbe.Properties.Items.Cast(Of Object)().First(Function(i) CInt(i.ID) = 12).ToString
         Dim op = Field(Of DevExpress.XtraEditors.ComboBoxEdit)(d, "cbeOperator")
         op.SelectedIndex = Enumerable.Range(0, op.Properties.Items.Count).First(Function(i) CInt(op.Properties.Items(i).ID) = 1)
         Field(Of Control)(d, "teWert").Text = "Bonn"

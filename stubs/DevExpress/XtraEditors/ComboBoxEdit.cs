@@ -25,6 +25,19 @@ namespace DevExpress.XtraEditors
             set { SelectedIndex = Properties.Items.IndexOf(value); }
         }
         protected virtual object ItemValue(object item) { return item; }
+        /// <summary>The drop-down lists the items by their text.</summary>
+        internal override System.Collections.Generic.List<System.Collections.Generic.KeyValuePair<string, object>> PopupItems()
+        {
+            var l = new System.Collections.Generic.List<System.Collections.Generic.KeyValuePair<string, object>>();
+            foreach (object item in Properties.Items) l.Add(new System.Collections.Generic.KeyValuePair<string, object>(Convert.ToString(item), ItemValue(item)));
+            return l;
+        }
+        /// <summary>Typed text that is an item's text (case ignored) selects that item; other text is the value itself.</summary>
+        protected override object ParseEditValue(string text)
+        {
+            foreach (object item in Properties.Items) if (string.Equals(Convert.ToString(item), text, StringComparison.OrdinalIgnoreCase)) return ItemValue(item);
+            return base.ParseEditValue(text);
+        }
         object lastItem;
         /// <summary>SelectedIndexChanged is raised only when the selected item changes: not for an equal item, and not for a
         /// change of the item list (an item no longer in the list counts as none selected).</summary>

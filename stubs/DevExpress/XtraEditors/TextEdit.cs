@@ -48,7 +48,7 @@ namespace DevExpress.XtraEditors
             IsModified = true;
             EditValueChanged?.Invoke(this, EventArgs.Empty);
         }
-        void ShowValue()
+        protected void ShowValue()
         {
             syncing = true;
             try { base.Text = FormatEditValue(editValue); } finally { syncing = false; }

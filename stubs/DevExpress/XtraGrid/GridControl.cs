@@ -26,7 +26,7 @@ namespace DevExpress.XtraGrid
         BaseView mainView;
         object dataSource;
         int topRow;
-        TextBox editor;
+        DevExpress.XtraEditors.BaseEdit editor;
         GridColumn editColumn;
         int editRow;
 
@@ -84,8 +84,8 @@ namespace DevExpress.XtraGrid
         ColumnView View { get { return mainView as ColumnView; } }
         int RowHeight { get { return Font.Height + 6; } }
         /// <summary>The data row under a client point, or InvalidRowHandle (header or empty space).</summary>
-        internal int RowAt(Point pt) { int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
-        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - RowHeight) / RowHeight); } }
+        internal int RowAt(Point pt) { pt.Y -= FindPanelHeight; int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
+        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - FindPanelHeight - RowHeight) / RowHeight); } }
 
         internal void RefreshView() { Invalidate(); }
         internal void RefreshData() { Invalidate(); }
@@ -105,7 +105,7 @@ namespace DevExpress.XtraGrid
         {
             int x = 0;
             foreach (var c in View.VisibleColumns) { if (c == column) break; x += c.Width; }
-            return new Rectangle(x, (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
+            return new Rectangle(x, FindPanelHeight + (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
         }
 
         protected override void OnPaint(PaintEventArgs e)
@@ -114,6 +114,7 @@ namespace DevExpress.XtraGrid
             var view = View;
             if (view == null) return;
             var g = e.Graphics;
+            g.TranslateTransform(0, FindPanelHeight);
             var cols = view.VisibleColumns;
             int x = 0;
             foreach (var c in cols)
@@ -135,6 +136,14 @@ namespace DevExpress.XtraGrid
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
                     var style = (view as GridView)?.RaiseRowCellStyle(row, c);
                     if (!focused && style != null && !style.BackColor.IsEmpty) using (var b = new SolidBrush(style.BackColor)) g.FillRectangle(b, r);
+                    var check = CheckItem(row, c);
+                    if (check != null)
+                    {
+                        int side = Math.Min(13, RowHeight - 4);
+                        ControlPaint.DrawCheckBox(g, new Rectangle(r.X + (r.Width - side) / 2, r.Y + (r.Height - side) / 2, side, side), IsChecked(view.GetRowCellValue(row, c), check) ? ButtonState.Checked | ButtonState.Flat : ButtonState.Flat);
+                        cx += c.Width;
+                        continue;
+                    }
                     string text = view.GetRowCellDisplayText(row, c);
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
@@ -150,6 +159,7 @@ namespace DevExpress.XtraGrid
             Focus();
             var view = View;
             if (view == null) return;
+            if (FindPanelHeight > 0) e = new MouseEventArgs(e.Button, e.Clicks, e.X, e.Y - FindPanelHeight, e.Delta);
             view.RaiseMouseDown(e);
             if (e.Y < RowHeight)
             {
@@ -170,6 +180,7 @@ namespace DevExpress.XtraGrid
                 int cx = 0; GridColumn cell = null;
                 foreach (var c in view.VisibleColumns) { if (e.X < cx + c.Width) { cell = c; break; } cx += c.Width; }
                 gv.RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell));
+                ShowEditorByMouse(e, row, cell);
             }
         }
 
@@ -191,6 +202,7 @@ namespace DevExpress.XtraGrid
             if (e.Handled) return;
             base.OnKeyDown(e);
             if (View == null) return;
+            if (e.KeyData == (Keys.Control | Keys.F) && mainView is GridView find && find.OptionsFind.AllowFindPanel) { find.ShowFindPanel(); findBox.Focus(); return; }
             if (e.KeyCode == Keys.Down) View.MoveBy(1);
             else if (e.KeyCode == Keys.Up) View.MoveBy(-1);
         }
@@ -215,36 +227,120 @@ namespace DevExpress.XtraGrid
             if (mainView != null) mainView.RaiseMouseUp(e);
         }
 
-        // Editing: a text box over the cell; its text is written back when the editor closes.
+        // The find panel: a text box above the header whose text is the view's find text (Escape closes it).
+        Panel findPanel;
+        TextBox findBox;
+        int FindPanelHeight { get { return findPanel != null && findPanel.Visible ? findPanel.Height : 0; } }
+        /// <summary>Shows the find panel while the grid view has it open, with the view's find text.</summary>
+        internal void UpdateFindPanel()
+        {
+            var view = mainView as GridView;
+            bool show = view != null && view.IsFindPanelVisible;
+            if (show && findPanel == null)
+            {
+                findPanel = new Panel { Dock = DockStyle.Top, Height = RowHeight + 8, BackColor = SystemColors.Control };
+                findBox = new TextBox { Location = new Point(4, 4), Width = 240, Anchor = AnchorStyles.Left | AnchorStyles.Top };
+                findBox.TextChanged += (s, e) => (mainView as GridView)?.ApplyFindFilter(findBox.Text);
+                findBox.KeyDown += (s, e) =>
+                {
+                    if (e.KeyCode == Keys.Escape && mainView is GridView v) { if (v.OptionsFind.ClearFindOnClose) v.ClearFindFilter(); v.HideFindPanel(); Focus(); e.Handled = true; }
+                    else if (e.KeyCode == Keys.Down || e.KeyCode == Keys.Enter) { Focus(); e.Handled = true; }
+                };
+                findPanel.Controls.Add(findBox);
+                Controls.Add(findPanel);
+            }
+            if (findPanel != null)
+            {
+                findPanel.Visible = show;
+                if (show && findBox.Text != view.FindFilterText) findBox.Text = view.FindFilterText;
+            }
+            Invalidate();
+        }
+
+        // Editing: the column's editor (its ColumnEdit's kind, else a text editor) over the cell; its value is written back
+        // when the editor closes. A check cell is toggled in place.
         internal bool IsEditing { get { return editor != null; } }
+        internal DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return editor; } }
+        static readonly DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit boolEdit = new DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit();
+        /// <summary>The check editor settings of a check cell: the column's check edit, or a default one for a Boolean field.</summary>
+        DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit CheckItem(int rowHandle, GridColumn column)
+        {
+            if (column.ColumnEdit != null) return column.ColumnEdit as DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit;
+            var pd = View.GetRow(rowHandle) == null ? null : TypeDescriptor.GetProperties(View.GetRow(rowHandle)).Find(column.FieldName, true);
+            return pd != null && pd.PropertyType == typeof(bool) ? boolEdit : null;
+        }
+        bool IsChecked(object value, DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit item) { return Equals(value, item.ValueChecked) || value != null && !(value is DBNull) && Convert.ToString(value) == Convert.ToString(item.ValueChecked); }
+        /// <summary>A left click on a data cell of an editable view focuses that column and opens the cell's editor.</summary>
+        void ShowEditorByMouse(MouseEventArgs e, int rowHandle, GridColumn column)
+        {
+            if (e.Button != MouseButtons.Left || column == null || View == null || View.FocusedRowHandle != rowHandle) return;
+            View.FocusedColumn = column;
+            ShowEditor(rowHandle, column);
+        }
         internal void ShowEditor(int rowHandle, GridColumn column)
         {
             var view = View;
             if (view == null || column == null || !view.IsValidRowHandle(rowHandle) || !column.Visible) return;
-            if (!column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
+            if (!view.Editable || !column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
             CloseEditor();
+            if (view.FocusedColumn != column) view.FocusedColumn = column;
+            if (!view.RaiseShowingEditor()) return;
             editColumn = column; editRow = rowHandle;
-            editor = new TextBox { Bounds = CellBounds(rowHandle, column), Text = Convert.ToString(view.GetRowCellValue(rowHandle, column)) };
-            editor.KeyDown += (s, e) => { EditorKeyDown?.Invoke(this, e); if (!e.Handled && e.KeyCode == Keys.Enter) CloseEditor(); };
-            editor.KeyPress += (s, e) => EditorKeyPress?.Invoke(this, e);
-            column.ColumnEdit?.Attach(editor);
-            editor.Leave += (s, e) => CloseEditor();
-            Controls.Add(editor);
+            var check = CheckItem(rowHandle, column);
+            if (check != null) { ToggleCheck(check); return; }
+            editor = column.ColumnEdit?.CreateEditor() as DevExpress.XtraEditors.TextEdit ?? new DevExpress.XtraEditors.TextEdit();
+            var edit = (DevExpress.XtraEditors.TextEdit)editor;
+            edit.Bounds = CellBounds(rowHandle, column);
+            edit.EditValue = view.GetRowCellValue(rowHandle, column);
+            edit.IsModified = false;
+            edit.EditValueChanging += (s, e) => column.ColumnEdit?.RaiseEditValueChanging(s, e);
+            edit.EditValueChanged += (s, e) => { column.ColumnEdit?.RaiseEditValueChanged(s); view.RaiseCellValueChanging(rowHandle, column, edit.EditValue); };
+            edit.KeyDown += (s, e) =>
+            {
+                EditorKeyDown?.Invoke(this, e);
+                if (e.Handled) return;
+                if (e.KeyCode == Keys.Enter) { CloseEditor(); Focus(); }
+                else if (e.KeyCode == Keys.Escape) { edit.IsModified = false; CloseEditor(); Focus(); }
+            };
+            edit.KeyPress += (s, e) => EditorKeyPress?.Invoke(this, e);
+            column.ColumnEdit?.Attach(edit);
+            edit.Leave += (s, e) => { if (!(edit is DevExpress.XtraEditors.PopupBaseEdit p && p.IsPopupOpen)) CloseEditor(); };
+            Controls.Add(edit);
+            edit.Focus();
+            edit.SelectAll();
+            view.RaiseShownEditor();
+        }
+        /// <summary>A check cell takes the other of its item's checked and unchecked values, as a click on its box gives it.</summary>
+        void ToggleCheck(DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit item)
+        {
+            object old = View.GetRowCellValue(editRow, editColumn);
+            object value = IsChecked(old, item) ? item.ValueUnchecked : item.ValueChecked;
+            if (Commit(old, value, item)) item.RaiseCheckedChanged(this);
+            View.RaiseHiddenEditor();
+        }
+        /// <summary>The editor's value goes to the cell through EditValueChanging of its settings and ValidatingEditor; false when refused.</summary>
+        bool Commit(object old, object value, DevExpress.XtraEditors.Repository.RepositoryItem item)
+        {
+            var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(old, value);
+            if (item is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit) { item.RaiseEditValueChanging(this, changing); if (!changing.Cancel) View.RaiseCellValueChanging(editRow, editColumn, value); }
+            if (changing.Cancel) return false;
+            var valid = View.RaiseValidatingEditor(changing.NewValue);
+            if (!valid.Valid) return false;
+            View.SetRowCellValue(editRow, editColumn, valid.Value);
+            if (item is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit) item.RaiseEditValueChanged(this);
+            return true;
         }
         internal void CloseEditor()
         {
             if (editor == null) return;
-            var box = editor;
+            var box = (DevExpress.XtraEditors.TextEdit)editor;
             editor = null;
-            if (View != null && box.Text != Convert.ToString(View.GetRowCellValue(editRow, editColumn)))
-            {
-                var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(View.GetRowCellValue(editRow, editColumn), box.Text);
-                if (editColumn.ColumnEdit != null) editColumn.ColumnEdit.RaiseEditValueChanging(box, changing);
-                var valid = changing.Cancel ? null : View.RaiseValidatingEditor(changing.NewValue);
-                if (valid != null && valid.Valid) View.SetRowCellValue(editRow, editColumn, valid.Value);
-            }
+            // Emptied text is no value in a cell that is not text.
+            object value = box.EditValue is string t && t == "" && View?.GetRowCellValue(editRow, editColumn) is object o && !(o is string) ? DBNull.Value : box.EditValue ?? DBNull.Value;
+            if (View != null && box.IsModified) Commit(View.GetRowCellValue(editRow, editColumn), value, null);
             Controls.Remove(box);
             box.Dispose();
+            View?.RaiseHiddenEditor();
         }
     }
 }

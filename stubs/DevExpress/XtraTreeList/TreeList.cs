@@ -45,6 +45,7 @@ namespace DevExpress.XtraTreeList
             Columns = new TreeListColumnCollection(this);
             Nodes = new TreeListNodes(this);
             Selection = new TreeListMultiSelection(this);
+            OptionsView = new TreeListOptionsView { Owner = this };
             HideSelection = false;
         }
 
@@ -58,7 +59,7 @@ namespace DevExpress.XtraTreeList
         public TreeListOptionsFind OptionsFind { get; } = new TreeListOptionsFind();
         public TreeListOptionsMenu OptionsMenu { get; } = new TreeListOptionsMenu();
         public TreeListOptionsSelection OptionsSelection { get; } = new TreeListOptionsSelection();
-        public TreeListOptionsView OptionsView { get; } = new TreeListOptionsView();
+        public TreeListOptionsView OptionsView { get; }
         public TreeListOptionsCustomization OptionsCustomization { get; } = new TreeListOptionsCustomization();
         public TreeListOptionsLayout OptionsLayout { get; } = new TreeListOptionsLayout();
         public int MinWidth { get; set; }
@@ -332,8 +333,18 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<CustomDrawNodeCellEventArgs> CustomDrawNodeCell;
         public event EventHandler<GetCustomNodeCellEditEventArgs> CustomNodeCellEditForEditing;
         public event EventHandler<PopupMenuShowingEventArgs> PopupMenuShowing;
-        /// <summary>Before/AfterCheckNode come from the user's check (mouse, keyboard), not from Checked set in code.</summary>
-        protected override void OnAfterCheck(TreeViewEventArgs e) { base.OnAfterCheck(e); if (e.Action != TreeViewAction.Unknown && e.Node?.Tag is TreeListNode n) AfterCheckNode?.Invoke(this, new NodeEventArgs(n)); }
+        /// <summary>The nodes show check boxes (a click on one or Space toggles it) as the view options say.</summary>
+        internal void UpdateCheckBoxes() { CheckBoxes = OptionsView.ShowCheckBoxes || OptionsView.CheckBoxStyle != DefaultNodeCheckBoxStyle.Default; }
+        /// <summary>Before/AfterCheckNode come from the user's check (mouse, keyboard), not from Checked set in code; with
+        /// recursive checking the user's check goes to the node's children too.</summary>
+        protected override void OnAfterCheck(TreeViewEventArgs e)
+        {
+            base.OnAfterCheck(e);
+            if (e.Action == TreeViewAction.Unknown || !(e.Node?.Tag is TreeListNode n)) return;
+            if (OptionsBehavior.AllowRecursiveNodeChecking) foreach (var child in Flatten(n).Skip(1)) child.Checked = n.Checked;
+            foreach (var node in Flatten(n)) node.UpdateView();
+            AfterCheckNode?.Invoke(this, new NodeEventArgs(n));
+        }
         protected override void OnBeforeCheck(TreeViewCancelEventArgs e)
         {
             base.OnBeforeCheck(e);

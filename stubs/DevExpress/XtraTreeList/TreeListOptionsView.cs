@@ -14,8 +14,12 @@ namespace DevExpress.XtraTreeList
         public bool ShowFooter { get; set; }
         public bool ShowPreview { get; set; }
         public bool ShowAutoFilterRow { get; set; }
-        public bool ShowCheckBoxes { get; set; }
-        public DefaultNodeCheckBoxStyle CheckBoxStyle { get; set; }
+        /// <summary>The tree whose nodes show check boxes when ShowCheckBoxes is set or CheckBoxStyle is not Default.</summary>
+        internal TreeList Owner;
+        bool showCheckBoxes;
+        DefaultNodeCheckBoxStyle checkBoxStyle;
+        public bool ShowCheckBoxes { get { return showCheckBoxes; } set { showCheckBoxes = value; Owner?.UpdateCheckBoxes(); } }
+        public DefaultNodeCheckBoxStyle CheckBoxStyle { get { return checkBoxStyle; } set { checkBoxStyle = value; Owner?.UpdateCheckBoxes(); } }
         public DrawFocusRectStyle FocusRectStyle { get; set; }
         public ShowFilterPanelMode ShowFilterPanelMode { get; set; }
     }

@@ -8,5 +8,7 @@ namespace DevExpress.XtraEditors.Repository
         public event DevExpress.XtraEditors.Controls.QueryProcessKeyEventHandler QueryProcessKey;
         internal void RaiseQueryProcessKey(object sender, System.Windows.Forms.Keys keyData) { QueryProcessKey?.Invoke(sender, new DevExpress.XtraEditors.Controls.QueryProcessKeyEventArgs(keyData)); }
         internal void RaiseValueChanged(object sender) { ValueChanged?.Invoke(sender, System.EventArgs.Empty); }
+        /// <summary>A number editor.</summary>
+        public override BaseEdit CreateEditor() { return new CalcEdit(); }
     }
 }

@@ -25,5 +25,7 @@ namespace DevExpress.XtraEditors.Repository
                 return item;
             }
         }
+        /// <summary>A combo box editor with these items.</summary>
+        public override BaseEdit CreateEditor() { var e = new ComboBoxEdit(); e.Properties.Items.AddRange((System.Collections.ICollection)Items); e.Properties.TextEditStyle = TextEditStyle; return e; }
     }
 }

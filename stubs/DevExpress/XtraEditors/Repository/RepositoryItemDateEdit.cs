@@ -26,5 +26,7 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHighlight { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.AppearanceObject AppearanceWeekNumber { get; } = new DevExpress.Utils.AppearanceObject();
         public DevExpress.Utils.DefaultBoolean CalendarDateEditing { get; set; }
+        /// <summary>A date editor.</summary>
+        public override BaseEdit CreateEditor() { return new DateEdit(); }
     }
 }

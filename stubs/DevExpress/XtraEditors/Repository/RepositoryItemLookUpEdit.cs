@@ -12,8 +12,16 @@ namespace DevExpress.XtraEditors.Repository
         public int AutoSearchColumnIndex { get; set; }
         public bool ShowHeader { get; set; } = true;
         public bool ShowFooter { get; set; } = true;
-        /// <summary>Kept; typed text not in the list is not taken as a value by the stand-in.</summary>
+        /// <summary>True: typed text that is no row's display text is taken as the value itself.</summary>
         public DevExpress.Utils.DefaultBoolean AcceptEditorTextAsNewValue { get; set; }
+        /// <summary>A lookup editor over these rows.</summary>
+        public override BaseEdit CreateEditor()
+        {
+            var e = new LookUpEdit();
+            e.Properties.DataSource = DataSource; e.Properties.ValueMember = ValueMember; e.Properties.DisplayMember = DisplayMember;
+            e.Properties.NullText = NullText; e.Properties.AcceptEditorTextAsNewValue = AcceptEditorTextAsNewValue; e.Properties.MaxLength = MaxLength;
+            return e;
+        }
         /// <summary>The DataSource row whose ValueMember equals the value, or null.</summary>
         public object GetDataSourceRowByKeyValue(object keyValue) { return GetRowByKeyValue(keyValue); }
         public DevExpress.Utils.AppearanceObject AppearanceDropDownHeader { get; } = new DevExpress.Utils.AppearanceObject();

@@ -12,5 +12,7 @@ namespace DevExpress.XtraEditors.Repository
         public decimal MinValue { get; set; }
         public decimal MaxValue { get; set; }
         public bool IsFloatValue { get; set; } = true;
+        /// <summary>A number editor.</summary>
+        public override BaseEdit CreateEditor() { return new SpinEdit(); }
     }
 }

@@ -44,6 +44,8 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.XtraEditors.Mask.MaskSettingsValues MaskSettings { get; } = new DevExpress.XtraEditors.Mask.MaskSettingsValues();
         /// <summary>The editor this item belongs to (null for a standalone item).</summary>
         public new DevExpress.XtraEditors.TextEdit OwnerEdit { get => base.OwnerEdit as DevExpress.XtraEditors.TextEdit; internal set => base.OwnerEdit = value; }
+        /// <summary>A text editor that takes as many characters as these settings allow.</summary>
+        public override BaseEdit CreateEditor() { var e = new TextEdit(); e.Properties.MaxLength = MaxLength; return e; }
         public event EventHandler PropertiesChanged;
         protected internal void OnPropertiesChangedInternal() { PropertiesChanged?.Invoke(this, EventArgs.Empty); }
     }

@@ -11,5 +11,7 @@ namespace DevExpress.XtraEditors.Repository
         public DevExpress.Utils.KeyShortcut CloseUpKey { get; set; }
         public DevExpress.XtraEditors.Controls.PopupBorderStyles PopupBorderStyle { get; set; }
         public string EditMask { get { return Mask.EditMask; } set { Mask.EditMask = value; } }
+        /// <summary>A time editor.</summary>
+        public override BaseEdit CreateEditor() { return new TimeEdit(); }
     }
 }

@@ -282,6 +282,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler HiddenEditor;
         public event CellValueChangedEventHandler CellValueChanged;
         public event CellValueChangedEventHandler CellValueChanging;
+        /// <summary>Raises ShowingEditor for the focused cell; false when a handler refused the editor.</summary>
+        internal bool RaiseShowingEditor() { var e = new CancelEventArgs(); ShowingEditor?.Invoke(this, e); return !e.Cancel; }
+        internal void RaiseShownEditor() { ShownEditor?.Invoke(this, EventArgs.Empty); }
+        internal void RaiseHiddenEditor() { HiddenEditor?.Invoke(this, EventArgs.Empty); }
+        internal void RaiseCellValueChanging(int rowHandle, GridColumn column, object value) { CellValueChanging?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value)); }
         public event EventHandler ColumnFilterChanged;
         /// <summary>The focused row, as the grid reports it.</summary>
         public int FocusedRowHandle
@@ -427,7 +432,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public void BeginDataUpdate() { BeginUpdate(); }
         public void EndDataUpdate() { EndUpdate(); RefreshData(); }
         public void RefreshRow(int rowHandle) { RefreshData(); }
-        /// <summary>The cell editor in use; the stand-in edits cells in a plain text box, so there is none.</summary>
-        public DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return null; } }
+        /// <summary>The cell editor that is open, or null.</summary>
+        public DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return GridControl?.ActiveEditor; } }
     }
 }

@@ -44,11 +44,12 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Repaints a cell: the stand-in grid repaints the view.</summary>
         public void InvalidateRowCell(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) { GridControl?.Invalidate(); }
         public bool IsFindPanelVisible { get; private set; }
-        public void ShowFindPanel() { IsFindPanelVisible = true; }
-        public void HideFindPanel() { IsFindPanelVisible = false; }
+        /// <summary>Shows the find panel above the grid's rows; its text filters them (FindFilterText).</summary>
+        public void ShowFindPanel() { IsFindPanelVisible = true; GridControl?.UpdateFindPanel(); }
+        public void HideFindPanel() { IsFindPanelVisible = false; GridControl?.UpdateFindPanel(); }
         /// <summary>The find panel's text: the view shows the rows whose visible columns hold each of its words.</summary>
         public string FindFilterText { get { return findFilterText; } set { ApplyFindFilter(value); } }
-        public void ApplyFindFilter(string text) { if (findFilterText == (text ?? "")) return; object before = GetFocusedRow(); findFilterText = text ?? ""; OnFindTextChanged(before); }
+        public void ApplyFindFilter(string text) { if (findFilterText == (text ?? "")) return; object before = GetFocusedRow(); findFilterText = text ?? ""; OnFindTextChanged(before); if (IsFindPanelVisible) GridControl?.UpdateFindPanel(); }
         internal override string FindText { get { return findFilterText; } }
 
         public void ClearGrouping() { BeginUpdate(); foreach (var c in Columns) c.GroupIndex = -1; EndUpdate(); }
