@@ -196,7 +196,8 @@ Public Class ImportJobs2Tests
                           stage = "refused" : Later(d, "bbiModelle") ' the code without its species
                       ElseIf TypeOf d Is Global.ObneZo.F_Imp_Zuord_JALVEVIA AndAlso stage = "refused" Then
                           refused = Messages()
-                          LogistikJobsTests.M(d, "gvHA").SetRowCellValue(0, "ID_T_HOLZART", 1)
+                          ' The species picked in the code's row by its short name typed into the list.
+                          LogistikJobsTests.TypeInCell(LogistikJobsTests.M(d, "gvHA"), 0, "ID_T_HOLZART", DorlaVex.C_Data.Table("SELECT KURZ FROM T_HOLZART WHERE ID = 1").Rows(0)(0).ToString)
                           stage = "model" : Later(d, "bbiModelle")
                       ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "model" Then
                           stage = "save" : Later(d, "bbiSpeichern")
