@@ -63,18 +63,18 @@ namespace DevExpress.XtraEditors
             protected override bool ProcessDialogKey(Keys keyData) { return Key != null && Key(keyData) || base.ProcessDialogKey(keyData); }
             protected override bool ProcessCmdKey(ref Message m, Keys keyData) { return Key != null && Key(keyData) || base.ProcessCmdKey(ref m, keyData); }
         }
-        /// <summary>F4 or Alt+Down opens the drop-down.</summary>
+        /// <summary>F4 or Alt+Down opens the drop-down of a list.</summary>
         protected override void OnKeyDown(KeyEventArgs e)
         {
-            if ((e.KeyCode == Keys.F4 || e.KeyCode == Keys.Down && e.Alt) && !Properties.ReadOnly && !IsPopupOpen) { ShowPopup(); e.Handled = true; return; }
+            if ((e.KeyCode == Keys.F4 || e.KeyCode == Keys.Down && e.Alt) && !Properties.ReadOnly && !IsPopupOpen && PopupItems() != null) { ShowPopup(); e.Handled = true; return; }
             base.OnKeyDown(e);
         }
-        /// <summary>A click on the drop-down button (the editor's right end) opens the drop-down, as does a click anywhere
-        /// in an editor whose text is not typed into.</summary>
+        /// <summary>A click on the drop-down button (the editor's right end) opens the drop-down of a list, as does a click
+        /// anywhere in an editor whose text is not typed into.</summary>
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
-            if (e.Button != MouseButtons.Left || Properties.ReadOnly || IsPopupOpen || Properties.Buttons.Count == 0) return;
+            if (e.Button != MouseButtons.Left || Properties.ReadOnly || IsPopupOpen || Properties.Buttons.Count == 0 || PopupItems() == null) return;
             if (e.X >= Width - SystemInformation.VerticalScrollBarWidth - 4 || ReadOnly || Properties.TextEditStyle != TextEditStyles.Standard) ShowPopup();
         }
         public virtual void ClosePopup()
