@@ -244,7 +244,7 @@ GO
 -- EUDR statements submitted to the EUDR service through the program's web API (017 C_EUDR
 -- serviceEudr_ExecuteDDSSubmit, 021 C_EudrService). The service account of an address (its password as C_Password
 -- stores it), the addresses a statement is made for, and a statement's products with their producers, species and
--- the producers' plots.
+-- the producers' plots (a product's DATUM_IMPORT: taken from the statement as the service gave it back).
 ALTER TABLE ADR ADD EUDR_USERNAME NVARCHAR(100) NULL
 GO
 ALTER TABLE ADR ADD EUDR_PASSWORT NVARCHAR(255) NULL
@@ -264,7 +264,8 @@ CREATE TABLE EUDR_PRODUKT (
     BESCHREIBUNG NVARCHAR(255) NULL,
     MASSE_KG DECIMAL(18,4) NULL,
     MASSE_FM DECIMAL(18,4) NULL,
-    GEO_OBJEKTE_SICHTBAR BIT NULL
+    GEO_OBJEKTE_SICHTBAR BIT NULL,
+    DATUM_IMPORT DATETIME NULL
 )
 GO
 CREATE TABLE EUDR_PRODUKT_DETAIL (

@@ -260,15 +260,16 @@ Public Class FbwJobsMainWindowTests
         Next
     End Sub
 
-    Private Function Submit() As List(Of String)
+    ''' <summary>The EUDR node's item pItem clicked with the node's statements selected.</summary>
+    Private Function EudrItem(Optional ByVal pItem As String = "bbiEudrServiceSubmit") As List(Of String)
         Return InMainWindow(Function(f)
-                                NetJobsTests.ClickInNode(f, "EUDR", "bbiEudrServiceSubmit")
+                                NetJobsTests.ClickInNode(f, "EUDR", pItem)
                                 Return New List(Of String)
                             End Function)
     End Function
 
     <Fact>
-    Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID()
+    Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID_AndIsFetchedBack()
         EudrStatement()
         For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, NHM_NUMMER, BESCHREIBUNG, MASSE_KG) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
                        "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME, NAME_LATEIN) VALUES (1, N'Fichte', N'Picea abies')",
@@ -277,7 +278,7 @@ Public Class FbwJobsMainWindowTests
                        "INSERT INTO EUDR_PRODUKT_PRODUZENT_GEOOBJEKT (ID_EUDR_PRODUZENT, ID_GEO_POSITION) VALUES (1, 1)"}
             DorlaVex.C_Data.ExecuteSQL(s)
         Next
-        Dim failures = Submit()
+        Dim failures = EudrItem()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Dim shown = Messages()
         Assert.Contains("IN-G1-20", shown)
@@ -289,12 +290,19 @@ Public Class FbwJobsMainWindowTests
         Next
         Assert.Matches("""geometryGeojson"":""[^""]+""", sent)
         Assert.Equal(kept.Uuid, DorlaVex.C_Data.Table("SELECT UUID FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0).ToString)
+        ' Its identifiers, then the statement by them, fetched back: the reference number kept, its product imported.
+        Assert.Empty(EudrItem("bbiEudrServiceGetInfo"))
+        Assert.Contains("IN-G1-20", Messages())
+        Assert.Equal(kept.ReferenceNumber, DorlaVex.C_Data.Table("SELECT REFERENZNUMMER FROM EUDR_KOPF WHERE ID = 1").Rows(0)(0).ToString)
+        Assert.Empty(EudrItem("bbiEudrServiceGetStatment"))
+        Assert.Contains("IN-G1-20", Messages())
+        Assert.Equal("4403", DorlaVex.C_Data.Table("SELECT NHM_NUMMER FROM EUDR_PRODUKT WHERE DATUM_IMPORT IS NOT NULL").Rows.Cast(Of DataRow).Single()(0).ToString)
     End Sub
 
     <Fact>
     Public Sub EUDR_StatementWithoutProducts_IsRefused()
         EudrStatement()
-        Dim failures = Submit()
+        Dim failures = EudrItem()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("FE-SE-01", Messages())
         Assert.Empty(_api.Statements)
