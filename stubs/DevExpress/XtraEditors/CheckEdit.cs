@@ -24,13 +24,17 @@ namespace DevExpress.XtraEditors
         public object EditValue { get => Checked; set => Checked = value != null && !(value is DBNull) && Convert.ToBoolean(value); }
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
-        /// <summary>EditValueChanging may cancel a change; a checked radio-group member unchecks the others.</summary>
+        /// <summary>EditValueChanging runs before the change (the old value still set) and may cancel it; a checked
+        /// radio-group member unchecks the others.</summary>
         protected override void OnCheckedChanged(EventArgs e)
         {
             if (reverting) return;
-            ChangingEventArgs a = new ChangingEventArgs(!Checked, Checked);
+            bool value = Checked;
+            reverting = true; Checked = !value; reverting = false;
+            ChangingEventArgs a = new ChangingEventArgs(!value, value);
             EditValueChanging?.Invoke(this, a);
-            if (a.Cancel) { reverting = true; Checked = !Checked; reverting = false; return; }
+            if (a.Cancel || Checked == value) return;
+            reverting = true; Checked = value; reverting = false;
             if (Checked && _properties.RadioGroupIndex >= 0 && Parent != null)
                 foreach (Control c in Parent.Controls)
                     if (c != this && c is CheckEdit other && other.Properties.RadioGroupIndex == _properties.RadioGroupIndex) other.Checked = false;
