@@ -1,5 +1,6 @@
 -- midetor_EUDR_KOPF_SEL @pID_ITEM, @pTYP: the EUDR headers linked to the delivery notice (@pTYP 'BM'), the contract
--- ('VERTRAG') or the timber entry ('HAB') @pID_ITEM, each with its lookups' short names and its latest status (ucEUDRGrid);
+-- ('VERTRAG'), the timber entry ('HAB') or the address ('ADR', the address form's EUDR tab) @pID_ITEM, each with its
+-- lookups' short names and its latest status (ucEUDRGrid);
 -- with @pTYP 'EUDR' the header @pID_ITEM itself, with its lookups' long names and its release, lock and completion
 -- dates too (the statement's form F_EUDR, ucEUDR).
 SELECT EUDR_KOPF.ID, EUDR_KOPF.REFERENZNUMMER, EUDR_KOPF.VERIFIZIERUNGSNUMMER, EUDR_KOPF.UUID, EUDR_KOPF.NAME,
@@ -23,5 +24,6 @@ LEFT JOIN T_ACTIVITY_TYPE ON T_ACTIVITY_TYPE.ID = EUDR_KOPF.ID_T_ACTIVITY_TYPE
 WHERE (@pTYP = 'BM' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM BM_EUDR_KOPF WHERE ID_BM_KOPF = @pID_ITEM))
    OR (@pTYP = 'VERTRAG' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM VERTRAG_EUDR_KOPF WHERE ID_VERTRAG_KOPF = @pID_ITEM))
    OR (@pTYP = 'HAB' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM HAB_EUDR_KOPF WHERE ID_HAB = @pID_ITEM))
+   OR (@pTYP = 'ADR' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM ADR_EUDR_KOPF WHERE ID_ADR = @pID_ITEM))
    OR (@pTYP = 'EUDR' AND EUDR_KOPF.ID = @pID_ITEM)
 ORDER BY EUDR_KOPF.ID;
