@@ -1,7 +1,7 @@
 -- Offers: the goods catalogue's groups as the catalogue search lists them (017 F_Waren_Suchen: short name, standard group).
 ALTER TABLE T_WAREN_GR ADD KURZ NVARCHAR(255) NULL
 GO
-ALTER TABLE T_WAREN_GR ADD STANDART BIT NULL
+ALTER TABLE T_WAREN_GR ADD STANDART BIT NULL DEFAULT 0
 GO
 -- Notes on offers and invoices (017 C_Alert: ALERT.ID_<table> of the focused row's node).
 ALTER TABLE ALERT ADD ID_ANGEBOT_KOPF INT NULL
