@@ -255,10 +255,10 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
-    Public Sub TaskList_Neu_OpensAnEmptyTask()
+    Public Sub TaskList_Neu_ATitleTypedAndSaved_IsListed()
         ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens the editor
-        ' of a new, empty task, and Back returns to the list.
-        Dim title As String = ""
+        ' of a new, empty task; the title typed makes Save possible, and Back returns to the list, which shows the task.
+        Dim title As String = "", listed As String() = Nothing
         OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
             Sub(m)
                 Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
@@ -271,9 +271,15 @@ Public Class AiTaskTests
                 Click(CType(LogistikJobsTests.M(list, "btnNew"), Control))
                 Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
                 title = CType(LogistikJobsTests.M(item, "titleLabel"), Control).Text & "|" & CType(LogistikJobsTests.M(item, "teTitle"), Control).Text
+                CType(LogistikJobsTests.M(item, "teTitle"), Control).Text = "Polter 7 rücken"
+                Dim save = CType(LogistikJobsTests.M(item, "btnSave"), Control)
+                Assert.True(save.Enabled, CType(LogistikJobsTests.M(item, "titleLabel"), Control).Text)
+                Click(save)
                 Click(CType(LogistikJobsTests.M(item, "btnBack"), Control))
+                listed = DirectCast(CType(LogistikJobsTests.M(list, "gcItems"), DevExpress.XtraGrid.GridControl).DataSource, IEnumerable(Of CalneRio.AufgabeItem)).Select(Function(i) i.Title).ToArray()
             End Sub)
         Assert.Equal("Neue Aufgabe|", title)
+        Assert.Equal({"Polter 7 rücken"}, listed)
     End Sub
 
     <Fact>

@@ -75,6 +75,7 @@ namespace DevExpress.Utils.MVVM
             Func<TViewModel, TSourceObject> read = sourceObjectSelector.Compile();
             bool busy = false;
             object last = null;
+            EventHandler edited = (s, e) => { if (!busy && ViewModel != null) context.Execute(updateCommandSelector); };
             context.AddRefresher(name =>
             {
                 if (busy || ViewModel == null) return;
@@ -82,13 +83,23 @@ namespace DevExpress.Utils.MVVM
                 try { value = read(ViewModel); }
                 catch (NullReferenceException) { return; }
                 if (ReferenceEquals(last, value) && value != null) return;
+                // An edit of the object through a binding of the source: Mono's BindingSource raises no
+                // CurrentItemChanged for it, so the object's property changes are followed here.
+                if (updateCommandSelector != null) { WatchValues(last, edited, false); WatchValues(value, edited, true); }
                 last = value;
                 busy = true;
                 try { bindingSource.DataSource = value ?? (object)typeof(TSourceObject); }
                 finally { busy = false; }
             });
             if (updateCommandSelector != null)
-                bindingSource.CurrentItemChanged += (s, e) => { if (!busy && ViewModel != null) context.Execute(updateCommandSelector); };
+                bindingSource.CurrentItemChanged += edited;
+        }
+
+        static void WatchValues(object item, EventHandler handler, bool watch)
+        {
+            if (item == null) return;
+            foreach (System.ComponentModel.PropertyDescriptor p in System.ComponentModel.TypeDescriptor.GetProperties(item))
+                if (watch) p.AddValueChanged(item, handler); else p.RemoveValueChanged(item, handler);
         }
 
         /// <summary>Calls action after every change of the view-model value (not with the value it has when bound).</summary>
