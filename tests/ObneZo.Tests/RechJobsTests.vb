@@ -185,9 +185,11 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Angebot_GoodsPosition_Saved_TheSumsAndTaxComputed()
+    Public Sub F_Angebot_GoodsPositionFromTheCatalogue_Saved_TheSumsAndTaxComputed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAREN_GR (NUMMER, LANG, UNZULASSIG) VALUES (N'1', N'Pflege', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO, ID_T_ME, ID_T_MWST, ID_T_WAREN_GR, IST_ABSCHLAGSZAHLUNG, IST_MWST_SATZ_ERZWINGEN) VALUES (5, N'Wertastung', 1, 1, 1, 1, 0, 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'A-1', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
@@ -201,13 +203,16 @@ Public Class RechJobsTests
                                Try
                                    Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
                                        Sub(w)
-                                           M(w, "bciWarenkatalog").Checked = False
-                                           Click(w, "bbiNeu")
-                                           M(w, "uctBezeichnung").Value = "Wertastung"
+                                           M(w, "bciWarenkatalog").Checked = True
+                                           Using tk = OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(
+                                               Sub(k)
+                                                   CType(M(k, "gvWaren"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0 ' the product's row clicked
+                                                   Click(k, "bbiAuswahl")
+                                               End Sub, failures)
+                                               Click(w, "bbiNeu")
+                                           End Using
                                            M(w, "ucnMenge").Value = "4"
                                            M(w, "ucnEinhpreisNetto").Value = "30"
-                                           M(w, "uchMwst").ValueID = "1"
-                                           M(w, "uchEinheit").ValueID = "1"
                                            Click(w, "bbiSpeichern")
                                        End Sub, failures)
                                        Click(f, "bbiArtPos")
@@ -221,7 +226,8 @@ Public Class RechJobsTests
         Application.Run(f)
         t.Dispose()
         If failures.Count > 0 Then Throw New Exception("in the offer; messages: " & Messages(), failures(0))
-        ' 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
+        ' The catalogue's product is the line; 4 x 30 net at 10 %, as C_Angebot.MakeTaxes wrote them.
+        Assert.Equal("5|Wertastung|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, LANG, ID_T_ME, ID_T_MWST FROM ANGEBOT_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("120|120|132", String.Join("|", DorlaVex.C_Data.Table("SELECT NETTOPREIS_WAREN, NETTOPREIS, BRUTTOPREIS FROM ANGEBOT_KOPF WHERE ID = 1").Rows(0).ItemArray))
         Assert.Equal("1|12|120", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_T_MWST, PREIS, PREIS_GRUND FROM ANGEBOT_MWST").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
