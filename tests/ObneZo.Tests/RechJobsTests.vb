@@ -188,8 +188,8 @@ Public Class RechJobsTests
     Public Sub F_Angebot_GoodsPositionFromTheCatalogue_Saved_TheSumsAndTaxComputed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAREN_GR (NUMMER, LANG, UNZULASSIG) VALUES (N'1', N'Pflege', 0)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO, ID_T_ME, ID_T_MWST, ID_T_WAREN_GR, IST_ABSCHLAGSZAHLUNG, IST_MWST_SATZ_ERZWINGEN) VALUES (5, N'Wertastung', 1, 1, 1, 1, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAREN_GR (NUMMER, LANG) VALUES (N'1', N'Pflege')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO, ID_T_ME, ID_T_MWST, ID_T_WAREN_GR, IST_ABSCHLAGSZAHLUNG, IST_MWST_SATZ_ERZWINGEN) VALUES (4, N'Pflanzung', 1, 1, 1, 1, 0, 0), (5, N'Wertastung', 1, 1, 1, 1, 0, 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, NUMMER, IST_NETTO) VALUES (1, 1, N'A-1', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
@@ -206,7 +206,7 @@ Public Class RechJobsTests
                                            M(w, "bciWarenkatalog").Checked = True
                                            Using tk = OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(
                                                Sub(k)
-                                                   CType(M(k, "gvWaren"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0 ' the product's row clicked
+                                                   CType(M(k, "gvWaren"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 1 ' the second product's row clicked
                                                    Click(k, "bbiAuswahl")
                                                End Sub, failures)
                                                Click(w, "bbiNeu")
