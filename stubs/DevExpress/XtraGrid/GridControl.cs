@@ -173,10 +173,7 @@ namespace DevExpress.XtraGrid
             {
                 var gridView = view as GridView;
                 if (e.Button != MouseButtons.Right || gridView == null) return;
-                int x = 0;
-                GridColumn column = null;
-                foreach (var c in view.VisibleColumns) { if (e.X < x + c.Width) { column = c; break; } x += c.Width; }
-                var menu = gridView.RaiseColumnMenu(column);
+                var menu = gridView.RaiseColumnMenu(ColumnAt(e.X));
                 if (menu != null) menu.ShowPopup(this, e.Location);
                 return;
             }
@@ -185,8 +182,7 @@ namespace DevExpress.XtraGrid
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
             if (row < view.RowCount && view is GridView gv)
             {
-                int cx = 0; GridColumn cell = null;
-                foreach (var c in view.VisibleColumns) { if (e.X < cx + c.Width) { cell = c; break; } cx += c.Width; }
+                var cell = ColumnAt(e.X);
                 gv.RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell));
                 ShowEditorByMouse(e, row, cell);
             }
