@@ -178,6 +178,8 @@ namespace DevExpress.XtraGrid
                 return;
             }
             int row = topRow + e.Y / RowHeight - 1;
+            // The line below the last row of an editable view with a new item row at the bottom adds a row there.
+            if (row == view.RowCount && view is GridView nv && nv.OptionsView.NewItemRowPosition == NewItemRowPosition.Bottom && nv.Editable) nv.AddNewRow();
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
             if (row < view.RowCount && view is GridView gv)

@@ -188,7 +188,9 @@ namespace DevExpress.XtraGrid.Views.Base
             var t = dr.Table.Clone();
             try { t.Columns.Add("\u0001unbound", column.UnboundType == UnboundColumnType.Decimal ? typeof(decimal) : column.UnboundDataType ?? typeof(object), column.UnboundExpression); }
             catch (Exception ex) when (ex is SyntaxErrorException || ex is EvaluateException) { return null; }
-            t.ImportRow(dr);
+            // A row added in the grid and not yet ended is detached from its table: its values are taken as they stand.
+            try { if (dr.RowState == DataRowState.Detached) t.Rows.Add(dr.ItemArray); else t.ImportRow(dr); }
+            catch (DataException) { return null; }
             var v = t.Rows[0]["\u0001unbound"];
             return v == DBNull.Value ? null : v;
         }
