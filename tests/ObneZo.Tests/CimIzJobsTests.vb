@@ -101,8 +101,8 @@ Public Class CimIzJobsTests
                    LogistikJobsTests.Click(a, "bbiAswahlData")
                    LogistikJobsTests.Click(a, "bbiAbgleich")
                    a.Close()
+                   Assert.Equal("", Messages()) ' (read before the main window's closing asks its question)
                End Sub)
-        Assert.Equal("", Messages())
         Assert.Equal({"1", "1"}, DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM HAB").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
