@@ -230,11 +230,6 @@ Partial Public Class ucBRIRIVO_ControlsAN
         uchSQL(uchTA, _SQL)
     End Sub
 
-    Private Sub uchBereitsmeldungNr_ValueDataSource() Handles uchBereitsmeldungNr.ValueDataSource
-        uchSQL(uchBereitsmeldungNr, "SELECT BEREITSMELDUNG.ID, BEREITSMELDUNG.NUMMER AS 'Nummer', BEREITSMELDUNG.DATUM_VON AS 'Datum von', BEREITSMELDUNG.DATUM_BIS AS 'Datum bis' FROM BEREITSMELDUNG " &
-                "WHERE BEREITSMELDUNG.IST_VORLAGE = 0 AND BEREITSMELDUNG.DATUM_STORNO IS NULL")
-    End Sub
-
     Private Sub uchTA_ValueChanged() Handles uchTA.ValueChanged
         Dim _Dt As DataTable
 

@@ -374,13 +374,16 @@ Public Class LogistikJobsTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE) VALUES (N'BM-001', 50, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TRANSPORTAUFTRAG (NUMMER, ID_BEREITSMELDUNG, ID_T_ME, IST_VORLAGE) VALUES (N'TA-1', 1, 1, 0)")
         InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", 0,
             Sub(f)
                 Dim uc = M(f, "ucControlsAN")
                 M(uc, "uctANNr").Value = "AN-7"
                 M(uc, "ucnMenge").Value = "22"
                 M(uc, "ucDatumAN").Value = "03.03.2026"
-                For Each p In {"uchME:fm", "uchBereitsmeldungNr:BM-001"}
+                ' The notice's number field is locked: the transport order's number, typed in, brings it.
+                HabJobsTests.Type(M(uc, "uchTA"), "TA-1")
+                For Each p In {"uchME:fm"}
                     M(uc, p.Split(":"c)(0)).ValueID = "1"
                     M(uc, p.Split(":"c)(0)).Value = p.Split(":"c)(1)
                 Next
