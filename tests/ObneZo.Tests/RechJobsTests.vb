@@ -409,6 +409,7 @@ Public Class RechJobsTests
         ' A PDF whose pages hold the printed customer and gross total (10 x 12 and 20 % tax).
         Dim text = SettingsJobsTests.PdfText(CType(d(1), Byte()))
         Assert.Contains("Muster", text)
+        Assert.Contains("RE-1", text)
         Assert.Contains("144,00", text)
         Assert.Single(IO.Directory.GetFiles(_dir, "Export_*.pdf"))
     End Sub
