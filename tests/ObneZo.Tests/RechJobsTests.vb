@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -329,16 +329,16 @@ Public Class RechJobsTests
         Assert.True(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_STORNO FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 
-    <Fact>
-    Public Sub AutomAbrech_FromASoldInvoice_TheForestOwnersSettlementIsMade()
-        ' Invoice 1 (printed) sold entry 1 (10 fm at 80) to the customer; its forest owner has no settlement yet.
+    ''' <summary>Invoice 1 (printed) sold entry 1 (10 fm at 80) to the customer; its forest owner (address 1) has no
+    ''' settlement yet: the settlement made as F_Rech's button opens it, the forest owners' category chosen, Neu clicked.</summary>
+    Private Sub AutomAbrech()
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
                        "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES ('100', N'Waldbesitzer', N'WB')",
                        "INSERT INTO HAB_KOPF (NAME) VALUES (N'HAB-1')",
                        "INSERT INTO HAB (ID_HAB_KOPF, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, 1, 3, 10, 10)",
-                       "INSERT INTO RECH_KOPF (ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, DATUM_FREIGABE) VALUES (2, 1, N'R-1', '2026-01-05')",
+                       "INSERT INTO RECH_KOPF (ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, DATUM_RECH, DATUM_FREIGABE) VALUES (2, 1, N'R-1', '2026-01-05', '2026-01-05')",
                        "INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, DATUM_RECH_DOKUMENT) VALUES (1, '2026-01-05')",
                        "INSERT INTO RECH_HOLZ (ID_RECH_KOPF, ID_T_ME, MENGE, PREIS_EINH) VALUES (1, 1, 10, 80)",
                        "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_RECH_HOLZ, ID_HAB) VALUES (1, 1, 1)",
@@ -358,6 +358,11 @@ Public Class RechJobsTests
             Global.ObneZo.C_Rech.RunAutomAbrech(1)
         End Using
         If failures.Count > 0 Then Throw New Exception("in the settlement; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub AutomAbrech_FromASoldInvoice_TheForestOwnersSettlementIsMade()
+        AutomAbrech()
         Dim n = DorlaVex.C_Data.Table("SELECT ID_T_KAT_ADRESS, ID_ADR_KU FROM RECH_KOPF WHERE ID = 2").Rows(0)
         Assert.Equal("1|1", n("ID_T_KAT_ADRESS").ToString & "|" & n("ID_ADR_KU").ToString)
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM RECH_HOLZ_HAB WHERE ID_RECH_KOPF = 2 AND ID_HAB = 1").Rows.Count)
@@ -379,9 +384,15 @@ Public Class RechJobsTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Forstpflanzen', 10, 12, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+        Ausdruck(1)
+    End Sub
+
+    ''' <summary>Invoice pId of the category 1 printed as the main window's Seriendruck item runs it on the selected
+    ''' invoice: the invoice ticked, Ausdruck clicked.</summary>
+    Private Sub Ausdruck(pId As Integer)
         Dim failures As New List(Of Exception)
         DorlaVex.C_Data.ExecuteSQL("CREATE TABLE #AUTOMAT_ABRECH (ID int PRIMARY KEY)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO #AUTOMAT_ABRECH (ID) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO #AUTOMAT_ABRECH (ID) VALUES (" & pId & ")")
         Using pdf = OnDialog(Of CalneRio.F_ViewerPdf)(Sub(v) v.Refresh(), failures) ' the printed PDF shown, closed
             Using tm = OnDialog(Of Global.ObneZo.F_Rech_AutomAbrech)(
                 Sub(f)
@@ -395,6 +406,31 @@ Public Class RechJobsTests
         End Using
         DorlaVex.C_Data.ExecuteSQL("DROP TABLE #AUTOMAT_ABRECH")
         If failures.Count > 0 Then Throw New Exception("in the print; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub AutomAbrech_TheSettlement_IsPrintedWithItsLineAndTheOwnersCertificate()
+        AutomAbrech()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar
+        LanviVo.C_SharedData.PathPrintTempLates = _dir ' the templates offered: the category's own
+        Dim template = IO.Path.Combine(_dir, "R_Rech.repx")
+        IO.File.WriteAllText(template, "<XtraReport />")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE T_KAT_ADRESS SET TEMPLATE_PATH_STANDART = @P WHERE ID = 1", {DorlaVex.C_Data.ParBindNVarCh("P", 500, template)})
+        For Each q In {"INSERT INTO EINST_RECHNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'GS-NUM', 1, 0)",
+                       "INSERT INTO T_ZAHLART (KURZ, LANG) VALUES (N'UE', N'Überweisung')",
+                       "UPDATE RECH_KOPF SET ID_T_ZAHLART = 1 WHERE ID = 2",
+                       "INSERT INTO T_ZERT_ART (KURZ, LANG) VALUES (N'PEFC', N'PEFC')",
+                       "INSERT INTO ADR_ZERT (ID_ADR, ID_T_ZERT_ART, NUMMER, PROZENT) VALUES (1, 1, N'PEFC/06-44-1', 100)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Ausdruck(2)
+        Dim d = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT, RECH_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 2").Rows(0)
+        Assert.Equal("GS-1_100.pdf", d(0).ToString)
+        Dim text = SettingsJobsTests.PdfText(CType(d(1), Byte()))
+        Assert.Contains("Waldbesitzer", text)
+        Assert.Contains("10,000", text)
+        ' The entry is bought under its owner's certificate.
+        Assert.Equal("1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ADR_ZERT FROM HAB_ZERT_EK").Rows(0).ItemArray))
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
@@ -248,6 +248,37 @@ Public Class SettingsJobsTests
             Assert.Contains("Bonn", cells)
         End Using
         Assert.Contains("Müller", PdfText(File.ReadAllBytes(exported(".pdf"))))
+    End Sub
+
+    <Fact>
+    Public Sub Seriendruck_TheInvoiceRowClicked_IsOfferedForPrint()
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster'), (N'301', N'Berger')",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, DATUM_RECH) VALUES (1, 1, 1, 1, '2026-03-02'), (1, 1, 2, 1, '2026-03-03')",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim offered As String = Nothing, clicked As String = Nothing
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "RECHFA_KUNDE")
+                                 ' The user clicks the list's second row, then Seriendruck.
+                                 Dim gc = Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV")
+                                 Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                 Dim y = Enumerable.Range(0, gc.Height).First(Function(i) gv.CalcHitInfo(New Drawing.Point(5, i)).RowHandle = 1)
+                                 GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gc, {New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)})
+                                 clicked = gv.GetRowCellValue(1, "ID").ToString
+                                 Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSeriendruck").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is Global.ObneZo.F_Rech_AutomAbrech Then
+                                     Dim rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvMain")
+                                     offered = String.Join(",", Enumerable.Range(0, rows.RowCount).Select(Function(i) rows.GetRowCellValue(i, "ID").ToString))
+                                 End If
+                                 d.Close()
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal(clicked, offered) ' that invoice alone
     End Sub
 
     ''' <summary>The words of a PDF file's pages, as a PDF reader finds them, joined by spaces.</summary>

@@ -179,6 +179,7 @@ namespace DevExpress.XtraGrid
             }
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+            if (row < view.RowCount && view is GridView) ((GridView)view).SelectByClick(row);
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
             if (row < view.RowCount && view is GridView gv)
             {

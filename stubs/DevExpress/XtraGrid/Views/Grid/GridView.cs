@@ -79,6 +79,15 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (!IsValidRowHandle(rowHandle)) return;
             if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
         }
+        /// <summary>A click on a data row: with multi-select the row becomes the selection; with Ctrl it is added to it or
+        /// taken from it.</summary>
+        internal void SelectByClick(int rowHandle)
+        {
+            if (!OptionsSelection.MultiSelect) return;
+            if ((System.Windows.Forms.Control.ModifierKeys & System.Windows.Forms.Keys.Control) == 0) selected.Clear();
+            else if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); return; }
+            selected.Add(rowHandle); LayoutChanged(); RaiseSelectionChanged();
+        }
         protected override void OnFocusedRowSelection() { if (!OptionsSelection.MultiSelect) RaiseSelectionChanged(); }
         public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
