@@ -90,6 +90,11 @@ namespace Microsoft.Data.SqlClient
             // holds that parameter's name.
             s = Regex.Replace(s, @"\bsys\s*\.\s*parameters\s+(\w+)\s+WHERE\s+\1\s*\.\s*object_id\s*=\s*OBJECT_ID\s*\(\s*([^()]+?)\s*\)\s+AND\s+\1\s*\.\s*name\s*=\s*([^\s()]+)",
                 "__procs $1 WHERE $1.name = replace($2, 'dbo.', '') AND instr($1.body, $3) > 0", I);
+            // dbo.sysobjects WHERE id = OBJECT_ID(name) AND OBJECTPROPERTY(id, N'IsProcedure') = 1|0 (the one property the callers
+            // ask): the kept procedure, or the table or view (dbo. dropped), of that name.
+            s = Regex.Replace(s, @"\b(?:dbo\s*\.\s*)?sysobjects\s+WHERE\s+id\s*=\s*OBJECT_ID\s*\(\s*([^()]+?)\s*\)\s+AND\s+OBJECTPROPERTY\s*\(\s*id\s*,\s*\u0001\d+\u0002\s*\)\s*=\s*([01])",
+                "(SELECT name, 1 AS IS_PROC FROM __procs UNION ALL SELECT name, 0 FROM sqlite_master WHERE type IN ('table', 'view')) o "
+                + "WHERE o.name = replace($1, 'dbo.', '') COLLATE NOCASE AND o.IS_PROC = $2", I);
             s = Regex.Replace(s, @"\bsys\s*\.\s*database_files\b", "(SELECT pc.page_count * ps.page_size / 8192 AS size FROM pragma_page_count() pc, pragma_page_size() ps)", I);
             // INFORMATION_SCHEMA.COLUMNS: the columns of every table and view, from SQLite's table_info.
             s = Regex.Replace(s, @"\bINFORMATION_SCHEMA\s*\.\s*COLUMNS\b", "(SELECT m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, "

@@ -400,4 +400,27 @@ Public Class AdrJobs2MainWindowTests
         Assert.Equal("1:0:0,2:0:0,99:1:4", String.Join(",", DorlaVex.C_Data.Table("SELECT ID_ADR, UNZULASSIG, ANZAHL_FEHLGESCHLAGENE_LOGINS FROM LOG_NG_SERVICE ORDER BY ID_ADR").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & ":" & If(CBool(r(1)), 1, 0) & ":" & r(2).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub Address_ClickedInItsCategoryNode_DeletedWithItsCategories()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'KU', N'Kunde', N'KUNDE'), (N'LI', N'Lieferant', N'LIEF')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ADR_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ADR_KUNDE', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'1001', N'HU', N'Huber'), (N'1002', N'MA', N'Maier')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1), (2, 2)")
+        Dim clicked As Object = Nothing
+        Dim failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "ADR_KUNDE")
+                                        ' The user clicks the second address's row and deletes it (asked, Yes).
+                                        Dim gc = DirectCast(f.GetType().GetProperty("gcLV", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraGrid.GridControl)
+                                        ClickRow(gc, 1)
+                                        clicked = DirectCast(gc.MainView, DevExpress.XtraGrid.Views.Grid.GridView).GetDataRow(1)("ID")
+                                        DirectCast(f.GetType().GetProperty("bbiLoschen", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevExpress.XtraBars.BarButtonItem).PerformClick()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim other As Integer = If(CInt(clicked) = 1, 2, 1)
+        Assert.Equal(other.ToString, String.Join(",", DorlaVex.C_Data.Table("SELECT ID FROM ADR").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Equal(other.ToString, String.Join(",", DorlaVex.C_Data.Table("SELECT DISTINCT ID_ADR FROM ADR_KAT").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
 End Class

@@ -56,6 +56,12 @@ Public MustInherit Class MainWindowTest
         MyBase.Dispose()
     End Sub
 
+    ''' <summary>A left click of the mouse on the row pRow of the grid (where the grid shows it).</summary>
+    Friend Shared Sub ClickRow(ByVal pGrid As DevExpress.XtraGrid.GridControl, ByVal pRow As Integer)
+        Dim y = Enumerable.Range(0, pGrid.Height).First(Function(v) pGrid.MainView.CalcHitInfo(New Drawing.Point(5, v)).RowHandle = pRow)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pGrid, {New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)})
+    End Sub
+
     ''' <summary>Opens the main window and runs pWalk on it once it is shown; what fails is returned, one line each.</summary>
     Friend Shared Function InMainWindow(ByVal pWalk As Func(Of Global.ObneZo.F_Main_Ribb, List(Of String))) As List(Of String)
         Dim failures As New List(Of String)

@@ -125,6 +125,26 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM AUFTRAG_KOPF").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_Auftrag_WorkerClickedInTheOrdersAssignments_Saved()
+        Sql("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'MA', N'Mitarbeiter', N'ARBEI')",
+            "INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0), (N'MAIER', N'502', N'Maier', 0)",
+            "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1)")
+        ' The new order saved; on its assignments, its workers: in edit mode the second worker's row clicked, saved.
+        InNewOrder(0, Sub(f)
+                          M(f, "uctAuftragsname").Value = "Pflege"
+                          Click(f, "bbiSpeichern")
+                          M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpAbwicklung")
+                          M(f, "rgAbwicklung").SelectedIndex = 0
+                          Click(f, "bbiBearbeiten")
+                          MainWindowTest.ClickRow(M(f, "gcAbwicklungData"), 1)
+                          Click(f, "bbiSpeichern")
+                      End Sub)
+        Dim shown = Messages()
+        Assert.True(shown = "", shown)
+        Assert.Equal("1|2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF, ID_ADR FROM AUFTRAG_ADR_ARB").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
     ''' <summary>The time records node's Neu (c_mdiRun.RunF_Zeiterfassung with id 0), a new record begun with its Neu.</summary>
     Private Sub InNewTimeRecord(pSteps As Action(Of Global.ObneZo.F_Zeiterfassung))
         InForm(Of Global.ObneZo.F_Zeiterfassung)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "ZEITERFASSUNG", 0),

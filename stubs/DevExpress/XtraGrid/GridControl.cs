@@ -179,6 +179,14 @@ namespace DevExpress.XtraGrid
             }
             int row = topRow + e.Y / RowHeight - 1;
             if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+            // With multi-select a click selects the row alone, a Ctrl+click (or, with check boxes, a click on the row's box, which
+            // is the row here) adds it to the selection or takes it out.
+            if (row < view.RowCount && e.Button == MouseButtons.Left && view is GridView multi && multi.OptionsSelection.MultiSelect)
+            {
+                bool ctrl = (ModifierKeys & Keys.Control) != 0 || multi.OptionsSelection.MultiSelectMode == GridMultiSelectMode.CheckBoxRowSelect;
+                if (!ctrl) multi.ClearSelection();
+                if (ctrl && multi.IsRowSelected(row)) multi.UnselectRow(row); else multi.SelectRow(row);
+            }
             if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
             if (row < view.RowCount && view is GridView gv)
             {

@@ -334,11 +334,12 @@ namespace DevExpress.XtraGrid.Views.Base
         public event DevExpress.Data.SelectionChangedEventHandler SelectionChanged;
         int selectionLock;
         bool selectionChangedLater;
-        /// <summary>Raises SelectionChanged now, or once at EndSelection while a BeginSelection is open.</summary>
-        protected void RaiseSelectionChanged()
+        /// <summary>Raises SelectionChanged now (a Refresh, or the row added or removed), or once at EndSelection (a Refresh) while
+        /// a BeginSelection is open.</summary>
+        protected void RaiseSelectionChanged(System.ComponentModel.CollectionChangeAction action = System.ComponentModel.CollectionChangeAction.Refresh, int controllerRow = DevExpress.XtraGrid.GridControl.InvalidRowHandle)
         {
             if (selectionLock > 0) { selectionChangedLater = true; return; }
-            SelectionChanged?.Invoke(this, new DevExpress.Data.SelectionChangedEventArgs());
+            SelectionChanged?.Invoke(this, new DevExpress.Data.SelectionChangedEventArgs(action, controllerRow));
         }
         public void BeginSelection() { selectionLock++; }
         public void EndSelection()

@@ -77,10 +77,10 @@ namespace DevExpress.XtraGrid.Views.Grid
         public override void SelectRow(int rowHandle)
         {
             if (!IsValidRowHandle(rowHandle)) return;
-            if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } } else FocusedRowHandle = rowHandle;
+            if (OptionsSelection.MultiSelect) { if (selected.Add(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(System.ComponentModel.CollectionChangeAction.Add, rowHandle); } } else FocusedRowHandle = rowHandle;
         }
         protected override void OnFocusedRowSelection() { if (!OptionsSelection.MultiSelect) RaiseSelectionChanged(); }
-        public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(); } }
+        public override void UnselectRow(int rowHandle) { if (selected.Remove(rowHandle)) { LayoutChanged(); RaiseSelectionChanged(System.ComponentModel.CollectionChangeAction.Remove, rowHandle); } }
         public override void ClearSelection() { bool had = selected.Count > 0; selected.Clear(); base.ClearSelection(); if (had) RaiseSelectionChanged(); }
         public event RowClickEventHandler RowClick;
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
