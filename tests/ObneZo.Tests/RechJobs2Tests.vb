@@ -146,17 +146,7 @@ Public Class RechJobs2Tests
         ' Each with its entry's line (10 fm and 6 fm at 40) and its totals.
         Assert.Equal("10 40 400 400|6 40 240 240", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(RECH_HOLZ.MENGE AS FLOAT), CAST(RECH_HOLZ.PREIS_EINH AS FLOAT), CAST(RECH_HOLZ.PREIS AS FLOAT), CAST(RECH_KOPF.NETTOPREIS_HOLZ AS FLOAT) FROM RECH_HOLZ INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_HOLZ = RECH_HOLZ.ID INNER JOIN RECH_KOPF ON RECH_KOPF.ID = RECH_HOLZ.ID_RECH_KOPF ORDER BY RECH_HOLZ_HAB.ID_HAB").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         ' The first opened from the forest owners' invoice node.
-        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_WALDB", 1, False)
-        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               f.Close()
-                               If f.Visible Then f.Dispose()
-                           End Sub
-        t.Start()
-        Application.Run(f)
-        t.Dispose()
+        InInvoice(New List(Of Exception), Sub(f) Assert.True(f.Visible), 1, "RECHFA_WALDB")
         Assert.False(CBool(DorlaVex.C_Data.Table("SELECT IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF WHERE ID = 1").Rows(0)(0)))
     End Sub
 
@@ -170,10 +160,10 @@ Public Class RechJobs2Tests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_KOPF").Rows.Count)
     End Sub
 
-    ''' <summary>A customer invoice opened with the node's Bearbeiten (F_Rech); pSteps run on it once shown.</summary>
-    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech), Optional pId As Integer = 1)
+    ''' <summary>An invoice opened with its node's Bearbeiten (F_Rech, by default a customer's); pSteps run on it once shown.</summary>
+    Private Sub InInvoice(failures As List(Of Exception), pSteps As Action(Of Global.ObneZo.F_Rech), Optional pId As Integer = 1, Optional pNode As String = "RECHFA_KUNDE")
         Dim failure As Exception = Nothing
-        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "RECHFA_KUNDE", pId, False)
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, pNode, pId, False)
         Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().Single()
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
