@@ -233,20 +233,32 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Angebot_NewFromTheWizard_ItsHeaderMade_AndDeletedWhenGivenUp()
+    Public Sub F_Angebot_NewFromTheWizard_ItsHeaderAndCustomer_AndDeletedWhenGivenUp()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
-        Dim failures As New List(Of Exception), made As String = ""
-        ' The node's Neu: the wizard's first tile, Next: the new header with its free fields' row; closed, the user's Yes
-        ' deletes it again.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ANGEBOTSTATUS (KURZ, LANG, NUMMER, STANDART, LDNR) VALUES (N'OFFEN', N'Offen', N'1', 1, 1)")
+        Dim failures As New List(Of Exception), made As String = "", saved As String = ""
+        ' The node's Neu: the wizard's first tile, Next: the new header with its free fields' row. The next page's first
+        ' tile, Next: the customer picked in the address search, then the header's page with its stored values. Closed,
+        ' the user's Yes deletes the offer again.
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
         Try
             Using tm = OnDialog(Of Global.ObneZo.F_VermWizzard)(
                 Sub(w)
-                    CType(M(w.CurrentControl, "tg"), DevExpress.XtraEditors.TileGroup).Items(0).PerformItemClick()
-                    CType(LogistikJobsTests.M(M(w, "nbNext"), "Button"), Button).PerformClick()
+                    Dim nextStep = Sub()
+                                       CType(M(w.CurrentControl, "tg"), DevExpress.XtraEditors.TileGroup).Items(0).PerformItemClick()
+                                       CType(LogistikJobsTests.M(M(w, "nbNext"), "Button"), Button).PerformClick()
+                                   End Sub
+                    nextStep()
                     made = String.Join("|", DorlaVex.C_Data.Table("SELECT ANGEBOT_KOPF.ID_ACL, ANGEBOT_KOPF.ID_T_KAT_ADRESS, ANGEBOT_KOPF_FREE.ID FROM ANGEBOT_KOPF INNER JOIN ANGEBOT_KOPF_FREE ON ANGEBOT_KOPF_FREE.ID_ANGEBOT_KOPF = ANGEBOT_KOPF.ID").Rows.Cast(Of DataRow).Single().ItemArray)
+                    Using ta = OnDialog(Of CalneRio.F_Adresse_Suchen)(Sub(a) Click(a, "bbiAuswahl"), failures)
+                        nextStep()
+                    End Using
+                    Dim page = w.CurrentControl
+                    saved = String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU FROM ANGEBOT_KOPF").Rows(0)(0), page.GetType().Name, M(page, "uchStatus").ValueLong)
                 End Sub, failures)
                 Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "ANGEBOTFA_KUNDE", 0)
             End Using
@@ -255,6 +267,7 @@ Public Class RechJobsTests
         End Try
         If failures.Count > 0 Then Throw New Exception("in the wizard; messages: " & Messages(), failures(0))
         Assert.Equal("1|1|1", made)
+        Assert.Equal("1|ucAngebotKopf_edit|Offen", saved)
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ANGEBOT_KOPF").Rows.Count)
     End Sub
 

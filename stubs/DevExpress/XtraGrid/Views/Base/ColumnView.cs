@@ -268,7 +268,14 @@ namespace DevExpress.XtraGrid.Views.Base
         public event RowAllowEventHandler BeforeLeaveRow;
         /// <summary>Raised when the view gets a new data source.</summary>
         public event EventHandler RowCountChanged;
-        protected internal override void OnDataSourceChanged() { base.OnDataSourceChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty); }
+        bool hadRows;
+        /// <summary>Rows where there were none: the focus comes to a row, which (without multi-select) is the selection.</summary>
+        protected internal override void OnDataSourceChanged()
+        {
+            base.OnDataSourceChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty);
+            if (RowCount > 0 && !hadRows) OnFocusedRowSelection();
+            hadRows = RowCount > 0;
+        }
         public event ValidateRowEventHandler ValidateRow;
         bool validatingRow;
         public event InvalidRowExceptionEventHandler InvalidRowException;
