@@ -5,7 +5,7 @@ Imports ObneZo.Tests.HabJobsTests
 Imports ObneZo.Tests.HabJobs2Tests
 
 ''' <summary>
-''' Timber: the forwarder's print of the notices' serial change, the pile map's export and text.
+''' Timber: the forwarder's print of the notices' serial change, the pile map's export and text, an entry's purchase certificate.
 ''' </summary>
 Public Class HabJobs3Tests
     Inherits FreshDatabaseTest
@@ -134,6 +134,51 @@ Public Class HabJobs3Tests
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
         Assert.Contains("Fertig!", Messages())
         Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseCertificate_PickedFromTheForestOwnersPermittedOnes_AddedToTheEntry()
+        ' The entry's forest owner has a permitted and a withdrawn certificate, its customer (invoiced outgoing) one more.
+        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 0), (N'KU', N'Kunde', N'KUNDE', 1)",
+                       "INSERT INTO ADR (NUMMER, NAME) VALUES ('100', N'Huber Wald'), ('200', N'Säge Süd')",
+                       "INSERT INTO T_ZERT_ART (KURZ, LANG) VALUES (N'PEFC', N'PEFC')",
+                       "INSERT INTO ADR_ZERT (ID_ADR, ID_T_ZERT_ART, NUMMER, PROZENT, UNZULASSIG) VALUES (1, 1, N'W-1', 70, 1), (1, 1, N'W-2', 60, 0), (2, 1, N'K-1', 100, 0)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (1, 2, 2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The one certificate offered is picked in the selection list.
+        Dim offered As String = ""
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim g = h.Controls.OfType(Of DataGridView).Single
+                                  offered = String.Join("|", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("NUMMER").Value.ToString))
+                                  g.Rows(0).Selected = True
+                                  h.DialogResult = DialogResult.OK
+                              End Sub
+        pick.Start()
+        Dim shown As Integer
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Field(Of DevExpress.XtraTab.XtraTabControl)(hab, "xtcHabdaten").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(hab, "xtpHabZert")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiHabZertAdd").PerformClick()
+                shown = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabZertEK").DataRowCount
+            End Sub)
+        pick.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal("W-2", offered)
+        Assert.Equal(1, shown)
+        Assert.Equal("1 2 60", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ADR_ZERT, PROZENT FROM HAB_ZERT_EK").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDbl(v))))
     End Sub
 
     <Fact>
