@@ -1,8 +1,9 @@
 -- wfp_HAB_SEL @pID_HAB_KOPF, @pID_T_HABART: the entries of one kind of a timber entry header with the names of what they
--- point to (the grid of the timber tab and its entry editor ucHabHDS read them). POLTER_NUMMER is the number of the entry's pile
--- (ID_POLTER), named before HAB.* so that it wins over the entry's own older column of that name.
+-- point to (the grid of the timber tab, its entry editor ucHabHDS and F_HAB's entry page read them). POLTER_NUMMER is the
+-- number of the entry's pile (ID_POLTER), named before HAB.* so that it wins over the entry's own older column of that name.
 SELECT POLTER.NUMMER AS POLTER_NUMMER, HAB.*, HAB_LOS_KOPF.LOSNR, HAB_LOS_KOPF.LOSNR AS HAB_LK_LOSNR, POLTER.NUMMER AS POLTER_NR,
     T_HABART.KURZ AS T_HABART_KURZ, T_HABART.LANG AS T_HABART_LANG, T_ERFASSUNGSART.KURZ AS T_ERFASUNG_KURZ, T_ERFASSUNGSART.LANG AS T_ERFASUNG_LANG,
+    T_ERFASSUNGSART.EINZELSTAMM_CALC, T_ERFASSUNGSART.TYP,
     T_HOLZART.KURZ AS T_HOLZART_KURZ, T_HOLZART.LANG AS T_HOLZART_LANG, T_HOLZSORTE.KURZ AS T_HOLZSORTE_KURZ, T_HOLZSORTE.LANG AS T_HOLZSORTE_LANG,
     T_GKL.KURZ AS T_GKL_KURZ, T_GKL.LANG AS T_GKL_LANG, T_STKL.KURZ AS T_STKL_KURZ, T_STKL.LANG AS T_STKL_LANG, T_ME.KURZ AS T_ME_KURZ, T_ME.LANG AS T_ME_LANG,
     T_KLST.KURZ AS T_KLST_KURZ, T_KLST.LANG AS T_KLST_LANG, ISNULL(T_KLST.IST_KSTUCK, 0) AS IST_KSTUCK, ISNULL(T_KLST.IST_FSTUCK, 0) AS IST_FSTUCK,

@@ -136,9 +136,13 @@ Public Class HabJobs3Tests
         Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
     End Sub
 
-    <Fact>
-    Public Sub PurchaseCertificate_PickedFromTheForestOwnersPermittedOnes_AddedToTheEntry()
-        ' The entry's forest owner has a permitted and a withdrawn certificate, its customer (invoiced outgoing) one more.
+    ''' <summary>
+    ''' A list with one entry whose forest owner has a permitted and a withdrawn certificate and whose customer (invoiced
+    ''' outgoing) has one more; pOpen opens the entry's form of type TF, pPage shows its entries' page, whose certificates
+    ''' are shown and its add item clicked; the first certificate offered is picked in the selection list. Returns the
+    ''' certificates offered and those shown after, "offered|shown".
+    ''' </summary>
+    Private Function AddPurchaseCertificate(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pPage As Func(Of TF, Control)) As String
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 0), (N'KU', N'Kunde', N'KUNDE', 1)",
                        "INSERT INTO ADR (NUMMER, NAME) VALUES ('100', N'Huber Wald'), ('200', N'Säge Süd')",
@@ -146,39 +150,62 @@ Public Class HabJobs3Tests
                        "INSERT INTO ADR_ZERT (ID_ADR, ID_T_ZERT_ART, NUMMER, PROZENT, UNZULASSIG) VALUES (1, 1, N'W-1', 70, 1), (1, 1, N'W-2', 60, 0), (2, 1, N'K-1', 100, 0)",
                        "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
                        "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
-                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR, RINDE_PROZENT, MANUEL_KUBATUR_UFAKT) VALUES (1, N'1', 1, 3, 12.5, 12.5, 0, 0)",
                        "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1)",
                        "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (1, 2, 2)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        ' The one certificate offered is picked in the selection list.
-        Dim offered As String = ""
+        Dim offered As String = "", shown As String = ""
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
                                   If h Is Nothing Then Exit Sub
                                   pick.Stop()
                                   Dim g = h.Controls.OfType(Of DataGridView).Single
-                                  offered = String.Join("|", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("NUMMER").Value.ToString))
+                                  offered = String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("NUMMER").Value.ToString))
                                   g.Rows(0).Selected = True
                                   h.DialogResult = DialogResult.OK
                               End Sub
         pick.Start()
-        Dim shown As Integer
-        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+        Dim failure = InMain(Of TF)(pOpen,
             Sub(f)
-                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
-                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
-                Dim hab = xtc.SelectedTabPage.Controls(0)
-                Field(Of DevExpress.XtraTab.XtraTabControl)(hab, "xtcHabdaten").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(hab, "xtpHabZert")
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiHabZertAdd").PerformClick()
-                shown = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabZertEK").DataRowCount
+                Dim page = pPage(f)
+                Field(Of DevExpress.XtraTab.XtraTabControl)(page, "xtcHabdaten").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(page, "xtpHabZert")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(page, "bbiHabZertAdd").PerformClick()
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(page, "gvHabZertEK")
+                shown = String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetDataRow(i)("NUMMER").ToString))
             End Sub)
         pick.Dispose()
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.Equal("W-2", offered)
-        Assert.Equal(1, shown)
+        Return offered & "|" & shown
+    End Function
+
+    <Fact>
+    Public Sub PurchaseCertificate_PickedFromTheForestOwnersPermittedOnes_AddedToTheEntry()
+        ' The list opened with the node's Bearbeiten; on its entries' page the owner's permitted certificate alone is offered.
+        Assert.Equal("W-2|W-2", AddPurchaseCertificate(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Function(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Return xtc.SelectedTabPage.Controls(0)
+            End Function))
         Assert.Equal("1 2 60", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ADR_ZERT, PROZENT FROM HAB_ZERT_EK").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDbl(v))))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseCertificate_AddedInTheTimberEntryForm()
+        ' F_HAB opened modal as the delivery-note reconciliation opens a list; its entries' page.
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the piles' map control
+        Assert.Equal("W-2|W-2", AddPurchaseCertificate(Of Global.ObneZo.F_HAB)(
+            Sub(main)
+                Using fHab As New Global.ObneZo.F_HAB
+                    fHab.RunModal(1, False)
+                End Using
+            End Sub,
+            Function(f)
+                Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcHAB").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Return f
+            End Function))
     End Sub
 
     <Fact>
