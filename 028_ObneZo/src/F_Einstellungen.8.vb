@@ -599,6 +599,7 @@ Partial Public Class F_Einstellungen
                 Next
                 ' An empty selection leaves the stored value unchanged.
                 If uchAdr.ValueID <> "" Then C_Optionen.SetText("EXP_IMP_ADR", uchAdr.ValueID)
+                If uchWPV.ValueID <> "" Then C_Optionen.SetText("EXP_IMP_WPV", uchWPV.ValueID)
                 C_Optionen.SetText("LAST_ADR_EXPORT", IIf(ucdLastAdrExp.Value = "", "", ucdLastAdrExp.Value))
                 C_Optionen.SetText("LAST_WPV_EXPORT", IIf(ucdLastWPVExp.Value = "", "", ucdLastWPVExp.Value))
                 C_Optionen.SetText("AUSDRUCK_TEMP", ucPathAusdruckeTemp.Value.Trim)

@@ -342,6 +342,37 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub GlobalSettings_PathsAndExchangeKinds_SavedOnAFreshDatabase()
+        ' The general pages (paths, mail, import/export) save only when every procedure of the custom queries page exists.
+        Dim editing As Boolean = True
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPath")
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                For Each path In {"ucPathAusdruckeTemp", "UcPathAdresseDokumenten", "ucPathTemplates", "ucPathObneZoPortServices", "ucPathSEPA"}
+                    Field(Of Object)(f, path).Value = _dir
+                Next
+                Dim wpv = Field(Of Object)(f, "uchWPV")
+                wpv.ValueID = "1" : wpv.Value = "1" : wpv.ValueLong = "Manuell"
+                For Each mail In {"ucEMailVersand", "ucEmailError"}
+                    Field(Of Object)(Field(Of Object)(f, mail), "uctMailMailFrom").Value = "versand@forst.example"
+                    Field(Of Object)(Field(Of Object)(f, mail), "uctMailUsername").Value = "versand"
+                    Field(Of Object)(Field(Of Object)(f, mail), "uctMailPassword").Value = "Ver-Sand2026"
+                Next
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                ' A refused save keeps the form in edit mode, where closing it would save again: the user cancels.
+                editing = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").Enabled
+                If editing Then Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("", Messages())
+        Assert.False(editing)
+        Assert.Equal(_dir, LanviVo.C_Optionen.GetText("PFAD_SEPA"))
+        Assert.Equal("1", LanviVo.C_Optionen.GetText("EXP_IMP_WPV"))
+    End Sub
+
+    <Fact>
     Public Sub GlobalSettings_AMailAccountsPasswords_KeptUnderTheMasterPassword_AndShownAgain()
         ' A fresh installation runs in master-password mode: the start stores this machine's record of the master password
         ' (the README's; AppMgr asks for it) and so begins with it.
