@@ -140,7 +140,8 @@ Public Class HabJobs3Tests
     ''' A list with one entry whose forest owner has a permitted and a withdrawn certificate and whose customer (invoiced
     ''' outgoing) has one more; pOpen opens the entry's form of type TF, pPage shows its entries' page, whose certificates
     ''' are shown and its add item clicked; the first certificate offered is picked in the selection list. Returns the
-    ''' certificates offered and those shown after, "offered|shown".
+    ''' certificates offered, those shown after, the stored row, and the rows shown and stored once it is taken off again:
+    ''' "offered|shown|stored|left".
     ''' </summary>
     Private Function AddPurchaseCertificate(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pPage As Func(Of TF, Control)) As String
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
@@ -155,7 +156,7 @@ Public Class HabJobs3Tests
                        "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (1, 2, 2)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        Dim offered As String = "", shown As String = ""
+        Dim offered As String = "", shown As String = "", stored As String = "", left As String = ""
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault(Function(o) o.Visible)
@@ -174,29 +175,38 @@ Public Class HabJobs3Tests
                 Field(Of DevExpress.XtraBars.BarButtonItem)(page, "bbiHabZertAdd").PerformClick()
                 Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(page, "gvHabZertEK")
                 shown = String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetDataRow(i)("NUMMER").ToString))
+                stored = String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ADR_ZERT, PROZENT FROM HAB_ZERT_EK").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDbl(v)))
+                ' Taken off again: the focused certificate, the question answered Yes.
+                gv.FocusedRowHandle = 0
+                Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+                Try
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(page, "bbiHabZertDelete").PerformClick()
+                Finally
+                    Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+                End Try
+                left = gv.DataRowCount & " " & DorlaVex.C_Data.Table("SELECT ID FROM HAB_ZERT_EK").Rows.Count
             End Sub)
         pick.Dispose()
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Return offered & "|" & shown
+        Return String.Join("|", offered, shown, stored, left)
     End Function
 
     <Fact>
     Public Sub PurchaseCertificate_PickedFromTheForestOwnersPermittedOnes_AddedToTheEntry()
         ' The list opened with the node's Bearbeiten; on its entries' page the owner's permitted certificate alone is offered.
-        Assert.Equal("W-2|W-2", AddPurchaseCertificate(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+        Assert.Equal("W-2|W-2|1 2 60|0 0", AddPurchaseCertificate(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
             Function(f)
                 Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
                 xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
                 Return xtc.SelectedTabPage.Controls(0)
             End Function))
-        Assert.Equal("1 2 60", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ADR_ZERT, PROZENT FROM HAB_ZERT_EK").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDbl(v))))
     End Sub
 
     <Fact>
     Public Sub PurchaseCertificate_AddedInTheTimberEntryForm()
         ' F_HAB opened modal as the delivery-note reconciliation opens a list; its entries' page.
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the piles' map control
-        Assert.Equal("W-2|W-2", AddPurchaseCertificate(Of Global.ObneZo.F_HAB)(
+        Assert.Equal("W-2|W-2|1 2 60|0 0", AddPurchaseCertificate(Of Global.ObneZo.F_HAB)(
             Sub(main)
                 Using fHab As New Global.ObneZo.F_HAB
                     fHab.RunModal(1, False)

@@ -1,0 +1,3 @@
+-- midetor_HAB_ZERT_EK_DEL @pID, @pID_USERS: takes a purchase certificate (the HAB_ZERT_EK row @pID) off its entry;
+-- midetor_ is this procedure's other name (wfp_HAB_ZERT_EK_DEL).
+DELETE FROM HAB_ZERT_EK WHERE ID = @pID;
