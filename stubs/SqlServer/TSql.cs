@@ -237,8 +237,23 @@ namespace Microsoft.Data.SqlClient
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");
             s = Regex.Replace(s, "\\+\\s*(\u0001\\d+\u0002)", "|| $1");
+            s = LongUnionAll(s);
             if (s.Trim().Trim(';').Trim() == "") s = "SELECT 1 WHERE 0";
             return Unmask(s, lits);
+        }
+
+        /// <summary>A UNION ALL of more plain SELECTs (no parentheses, no ORDER BY) than SQLite takes in one compound (500, where
+        /// SQL Server has no such limit): nested in parts of 400 terms, each read as SELECT * FROM (part).</summary>
+        private static string LongUnionAll(string s)
+        {
+            if (Regex.Matches(s, @"\bUNION\s+ALL\b", I).Count < 450) return s;
+            return Regex.Replace(s, @"(?:\bSELECT\b[^()]*?\bUNION\s+ALL\s+){450,}SELECT\b[^();]*", m =>
+            {
+                if (Regex.IsMatch(m.Value, @"\bORDER\s+BY\b", I)) return m.Value;
+                var terms = Regex.Split(m.Value, @"\bUNION\s+ALL\s+", I);
+                return string.Join(" UNION ALL ", Enumerable.Range(0, (terms.Length + 399) / 400)
+                    .Select(k => "SELECT * FROM (" + string.Join(" UNION ALL ", terms.Skip(k * 400).Take(400)) + ")"));
+            }, I);
         }
 
         /// <summary>One statement UPDATE a SET ... FROM table [AS] a [INNER] JOIN t2 [AS] a2 ON c2 ... [WHERE w] (or UPDATE table ... FROM
