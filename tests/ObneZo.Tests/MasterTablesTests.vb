@@ -118,6 +118,27 @@ Public Class MasterTablesTests
     End Sub
 
     <Fact>
+    Public Sub AddressCategory_SavedFromItsTableRow_IsListed()
+        Dim listed As Integer
+        Dim shown = InTable(Of CalneRio.F_A_T_KAT_ADRESSE)("TABELLE", 8, ' the address categories, a form over its own repository
+                            Sub(d)
+                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                m("uctTabelleNummer").Value = "7"
+                                m("uctTabelleKurz").Value = "SAEGE"
+                                m("uctTabelleLang").Value = "Sägewerke"
+                                m("uctTyp").Value = "SW"
+                                m("ucnAdrNrVon").Value = "70000"
+                                m("ucnAdrNrBis").Value = "79999"
+                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvData").DataRowCount
+                            End Sub)
+        Assert.Equal("", shown)
+        Assert.Equal(1, listed)
+        Assert.Equal({"7 SAEGE Sägewerke SW 70000 79999"}, DorlaVex.C_Data.Table("SELECT NUMMER, KURZ, LANG, TYP, ADR_NUMMER_VON, ADR_NUMMER_BIS FROM T_KAT_ADRESS").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub CustomNodeEdit_SetInTheUsersForm_OpensTheGroupMenu()
         ' As the login sets them on an installation with a master password (the users form keeps passwords so).
         LanviVo.C_SharedData.DPAPIEnabled = True
