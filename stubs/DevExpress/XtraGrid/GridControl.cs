@@ -180,22 +180,21 @@ namespace DevExpress.XtraGrid
             int row = topRow + e.Y / RowHeight - 1;
             // The line below the last row of an editable view with a new item row at the bottom adds a row there.
             if (row == view.RowCount && view is GridView nv && nv.OptionsView.NewItemRowPosition == NewItemRowPosition.Bottom && nv.Editable) nv.AddNewRow();
-            if (row < view.RowCount) view.SetFocusedRowFromGrid(row);
+            if (row >= view.RowCount) return;
+            view.SetFocusedRowFromGrid(row);
+            if (!(view is GridView gv)) return;
             // With multi-select a click selects the row alone, a Ctrl+click (or, with check boxes, a click on the row's box, which
             // is the row here) adds it to the selection or takes it out.
-            if (row < view.RowCount && e.Button == MouseButtons.Left && view is GridView multi && multi.OptionsSelection.MultiSelect)
+            if (e.Button == MouseButtons.Left && gv.OptionsSelection.MultiSelect)
             {
-                bool ctrl = (ModifierKeys & Keys.Control) != 0 || multi.OptionsSelection.MultiSelectMode == GridMultiSelectMode.CheckBoxRowSelect;
-                if (!ctrl) multi.ClearSelection();
-                if (ctrl && multi.IsRowSelected(row)) multi.UnselectRow(row); else multi.SelectRow(row);
+                bool ctrl = (ModifierKeys & Keys.Control) != 0 || gv.OptionsSelection.MultiSelectMode == GridMultiSelectMode.CheckBoxRowSelect;
+                if (!ctrl) gv.ClearSelection();
+                if (ctrl && gv.IsRowSelected(row)) gv.UnselectRow(row); else gv.SelectRow(row);
             }
-            if (row < view.RowCount && view is GridView) ((GridView)view).RaiseRowClick(new RowClickEventArgs(e, row));
-            if (row < view.RowCount && view is GridView gv)
-            {
-                var cell = ColumnAt(e.X);
-                gv.RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell));
-                ShowEditorByMouse(e, row, cell);
-            }
+            gv.RaiseRowClick(new RowClickEventArgs(e, row));
+            var cell = ColumnAt(e.X);
+            gv.RaiseRowCellClick(new RowCellClickEventArgs(e, row, cell));
+            ShowEditorByMouse(e, row, cell);
         }
 
         protected override bool IsInputKey(Keys keyData) { return keyData == Keys.Up || keyData == Keys.Down || base.IsInputKey(keyData); }
