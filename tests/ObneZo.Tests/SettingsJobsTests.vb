@@ -263,10 +263,8 @@ Public Class SettingsJobsTests
         Dim failure = InMain(Sub(f)
                                  FocusNode(f, "RECHFA_KUNDE")
                                  ' The user clicks the list's second row, then Seriendruck.
-                                 Dim gc = Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV")
                                  Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
-                                 Dim y = Enumerable.Range(0, gc.Height).First(Function(i) gv.CalcHitInfo(New Drawing.Point(5, i)).RowHandle = 1)
-                                 GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gc, {New MouseEventArgs(MouseButtons.Left, 1, 5, y, 0)})
+                                 MainWindowTest.ClickRow(Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 1)
                                  clicked = gv.GetRowCellValue(1, "ID").ToString
                                  Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSeriendruck").PerformClick()
                              End Sub,
