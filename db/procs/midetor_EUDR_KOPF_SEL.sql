@@ -2,7 +2,8 @@
 -- ('VERTRAG'), the timber entry ('HAB') or the address ('ADR', the address form's EUDR tab) @pID_ITEM, each with its
 -- lookups' short names and its latest status (ucEUDRGrid);
 -- with @pTYP 'EUDR' the header @pID_ITEM itself, with its lookups' long names and its release, lock and completion
--- dates too (the statement's form F_EUDR, ucEUDR).
+-- dates too (the statement's form F_EUDR, ucEUDR);
+-- with @pTYP 'HELP' every statement, to pick one to link (C_EUDR.RelationEUDR_Add, the EUDR tabs' Add).
 SELECT EUDR_KOPF.ID, EUDR_KOPF.REFERENZNUMMER, EUDR_KOPF.VERIFIZIERUNGSNUMMER, EUDR_KOPF.UUID, EUDR_KOPF.NAME,
        EUDR_KOPF.DATUM_VON, EUDR_KOPF.DATUM_BIS, EUDR_KOPF.BEMERKUNG,
        EUDR_KOPF.ID_T_OPERATOR_TYPE, T_OPERATOR_TYPE.KURZ AS T_OPERATOR_TYPE_KURZ,
@@ -26,4 +27,5 @@ WHERE (@pTYP = 'BM' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM BM_EUDR_KOPF W
    OR (@pTYP = 'HAB' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM HAB_EUDR_KOPF WHERE ID_HAB = @pID_ITEM))
    OR (@pTYP = 'ADR' AND EUDR_KOPF.ID IN (SELECT ID_EUDR_KOPF FROM ADR_EUDR_KOPF WHERE ID_ADR = @pID_ITEM))
    OR (@pTYP = 'EUDR' AND EUDR_KOPF.ID = @pID_ITEM)
+   OR @pTYP = 'HELP'
 ORDER BY EUDR_KOPF.ID;

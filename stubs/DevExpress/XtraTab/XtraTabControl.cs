@@ -27,6 +27,7 @@ namespace DevExpress.XtraTab
         protected override void OnSelecting(TabControlCancelEventArgs e)
         {
             base.OnSelecting(e);
+            if (e.TabPage is XtraTabPage page && !page.PageEnabled) { e.Cancel = true; return; }
             var args = new TabPageChangingEventArgs(lastPage, e.TabPage as XtraTabPage);
             SelectedPageChanging?.Invoke(this, args);
             if (args.Cancel) e.Cancel = true;

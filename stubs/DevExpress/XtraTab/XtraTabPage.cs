@@ -7,8 +7,9 @@ namespace DevExpress.XtraTab
     public class XtraTabPage : TabPage
     {
         internal XtraTabControl Owner;
-        bool pageVisible = true;
-        public bool PageEnabled { get { return Enabled; } set { Enabled = value; } }
+        bool pageVisible = true, pageEnabled = true;
+        /// <summary>A disabled page shows greyed and cannot be selected (its control refuses it).</summary>
+        public bool PageEnabled { get { return pageEnabled; } set { pageEnabled = value; Enabled = value; } }
         public bool PageVisible
         {
             get { return pageVisible; }
