@@ -246,6 +246,25 @@ Public Class AdrJobs4Tests
     End Sub
 
     <Fact>
+    Public Sub EudrTab_AStatementAdded_IsLinkedToTheAddressAndListed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EUDR_KOPF (NAME, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-1', 1, 1)")
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
+                                                      ' The statements to pick from; the one picked is linked and listed.
+                                                      AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(uc, "bbiEUDR_Add"),
+                                                                              AdrJobs3Tests.StepOn(Of CalneRio.F_GridHelp)(Sub(h)
+                                                                                                                               h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
+                                                                                                                               h.DialogResult = DialogResult.OK
+                                                                                                                           End Sub))
+                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrJobs3Tests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
+                                                      listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString))
+                                                  End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("EUDR-2026-1", listed)
+        Assert.Equal("1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR, ID_EUDR_KOPF FROM ADR_EUDR_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub SubsidiesTab_AGrantSavedAndListed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'FBG', N'Forstbetriebsgemeinschaft', N'WBFBG')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")

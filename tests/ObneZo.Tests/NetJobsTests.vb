@@ -217,6 +217,23 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
+    Public Sub C4_AnInvoiceQueuedFromItsNode_SentThroughTheDispatchModuleToItsCustomer()
+        MailAccount("LOGISTIK_JALVEVIA")
+        MailAccount("VERSANDMODUL")
+        WriteRight("RECHFA_KUNDE")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZ, NAME, EMAIL) VALUES (N'300', N'SAEGE', N'Saegewerk Huber', N'huber@wald.example')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 1, N'RE-1', 1, 0)")
+        RunInNode("RECHFA_KUNDE", "bbiVersandMailAddBckg")
+        ' Queued for the invoice's customer from the dispatch account, and sent in the background.
+        Dim mail = Assert.Single(_smtp.Mails)
+        Assert.Equal("huber@wald.example", mail.Key)
+        Assert.Contains("From: buero@forst.example", mail.Value)
+        Dim queued = DorlaVex.C_Data.Table("SELECT MODUL, ID_KOPF, IST_EMAIL, IST_BEARBEITUNG FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("RECHFA_KUNDE|1|True|False", String.Join("|", queued.ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub C4_PrintJobs_ShownForPrinting_AndMarkedPrinted()
         WriteRight("VERSAND_DRUCK_NO")
         Dim doc As String = Path.Combine(_dir, "Lieferschein_L-3.pdf")

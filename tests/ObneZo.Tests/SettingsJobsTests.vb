@@ -412,6 +412,37 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub GlobalSettings_LogisticsMailAccount_SetOnItsTab_WhichEditingOnAnotherTabKeepsClosed()
+        Assert.True(LanreTo.C_Password.CreateDPAPIRecord("Forst-Master1"))
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                Dim tabs = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcBRIRIVO")
+                Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpLogistik")
+                ' Editing begun on the page's first tab locks the others: the mail tab is not chosen.
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpBririvoMail")
+                Assert.Equal("xtpBRIRIVO_JALVEVIA", tabs.SelectedTabPage.Name)
+                ' Cancelled, the mail tab chosen and edited: its fields are open and the account saved.
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAbbrechen").PerformClick()
+                tabs.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpBririvoMail")
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").PerformClick()
+                Dim mail = Field(Of Object)(f, "ucEmailJALVEVIA")
+                Assert.True(Field(Of Control)(mail, "uctMailHost").Enabled)
+                Field(Of Object)(mail, "uctMailHost").Value = "127.0.0.1"
+                Field(Of Object)(mail, "uctMailPort").Value = "8025"
+                Field(Of Object)(mail, "uctMailMailFrom").Value = "logistik@forst.example"
+                Field(Of Object)(mail, "uctMailUsername").Value = "logistik"
+                Field(Of Object)(mail, "uctMailPassword").Value = "Post-Fach2026"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Dim stored = DorlaVex.C_Data.Table("SELECT HOST, PORT, MAIL_FROM FROM EINST_EMAIL WHERE PROPERTY_NAME = N'LOGISTIK_JALVEVIA'").Rows(0)
+        Assert.Equal("127.0.0.1|8025|logistik@forst.example", String.Join("|", stored.ItemArray))
+        Assert.True(LanreTo.C_AppSettings.SmtpConfigEmailJALVEVIA.ValidData)
+    End Sub
+
+    <Fact>
     Public Sub DatabaseBackup_WritesTheBackupFile_AndStatisticsRun_FromTheirNodes()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-G1-01', N'Datenbank sichern?', N'Back up?'), (N'SI-G1-02', N'Statistik aktualisieren?', N'Update statistics?')")
         Dim host As Form = Nothing
