@@ -1,0 +1,33 @@
+-- Certificate kinds given in percent (028 ucBRIRIVO_ControlsBM/TA/ALB: the contract's first certificate, read when a contract
+-- is chosen in a wood-ready notice, transport order or delivery confirmation).
+ALTER TABLE T_ZERT_ART ADD IST_PROZENT BIT NULL DEFAULT 0
+GO
+-- The pictures of a transport order (028 F_BRIRIVO_TA, tab Bilder: status, date, file name and the picture's bytes).
+CREATE TABLE TRANSPORTAUFTRAG_BILDER (
+    ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ID_TRANSPORTAUFTRAG INT NOT NULL,
+    ID_T_JALVEVIA_STATUS INT NULL,
+    DATUM_BILDER DATETIME NULL,
+    BILD_NAME NVARCHAR(255) NULL,
+    BILD VARBINARY(MAX) NULL
+)
+GO
+-- A delivery note line's data from the logistics service (027 C_Gen_BRIRIVO_TDN: list, truck, driver, wagon, the rest).
+ALTER TABLE LIEFERSCHEIN_DETAIL ADD NL_LISTE NVARCHAR(50) NULL
+GO
+ALTER TABLE LIEFERSCHEIN_DETAIL ADD NL_LKW_NR NVARCHAR(50) NULL
+GO
+ALTER TABLE LIEFERSCHEIN_DETAIL ADD NL_FAHRER NVARCHAR(255) NULL
+GO
+ALTER TABLE LIEFERSCHEIN_DETAIL ADD NL_WAGGON NVARCHAR(50) NULL
+GO
+ALTER TABLE LIEFERSCHEIN_DETAIL ADD NL_MENGE_REST DECIMAL(18,4) NULL
+GO
+-- Which goods lines of a delivery note may be invoiced, and to whom (028 F_IZ_Ribb, LFS_RECH_WAREN: billable lines of the
+-- invoice's address and category, or of none).
+ALTER TABLE LIEFERSCHEIN_WAREN ADD VERRECHENBAR BIT NULL DEFAULT 0
+GO
+ALTER TABLE LIEFERSCHEIN_WAREN ADD ID_ADR INT NULL
+GO
+ALTER TABLE LIEFERSCHEIN_WAREN ADD ID_T_KAT_ADRESS INT NULL
+GO
