@@ -1,0 +1,2 @@
+-- midetor_T_KLR_KOSTENART_DEL @ID: deletes one row of T_KLR_KOSTENART (F_A_T_KLR_KOSTENART's Löschen through C_Delete.T_KLR_KOSTENART).
+DELETE FROM T_KLR_KOSTENART WHERE ID = @ID;

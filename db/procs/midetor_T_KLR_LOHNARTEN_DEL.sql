@@ -1,0 +1,2 @@
+-- midetor_T_KLR_LOHNARTEN_DEL @ID: deletes one row of T_KLR_LOHNARTEN (F_A_T_KLR_LOHNARTEN's Löschen through C_Delete.T_KLR_LOHNARTEN).
+DELETE FROM T_KLR_LOHNARTEN WHERE ID = @ID;

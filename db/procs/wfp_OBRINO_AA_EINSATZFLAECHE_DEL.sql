@@ -1,0 +1,4 @@
+-- wfp_OBRINO_AA_EINSATZFLAECHE_DEL @pID: deletes a work order's area with its position (ucOBRINO_Flache's delete, in the grid
+-- and on the map).
+DELETE FROM GEO_POSITION WHERE ID IN (SELECT ID_GEO_POSITION FROM OBRINO_AA_EINSATZFLAECHE WHERE ID = @pID);
+DELETE FROM OBRINO_AA_EINSATZFLAECHE WHERE ID = @pID;

@@ -1,0 +1,2 @@
+-- wfp_TSM_KLR_SOLLSTUNDEN_DEL @JAHR: deletes the target hours of one year (F_A_TSM_KLR_SOLLSTUNDEN's Löschen through C_Delete.TSM_KLR_SOLLSTUNDEN).
+DELETE FROM TSM_KLR_SOLLSTUNDEN WHERE JAHR = @JAHR;

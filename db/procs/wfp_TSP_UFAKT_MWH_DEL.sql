@@ -1,0 +1,2 @@
+-- wfp_TSP_UFAKT_MWH_DEL @ID: deletes one row of TSP_UFAKT_MWH (F_A_TSP_UFAKT_MWH's Löschen through C_Delete.TSP_UFAKT_MWH).
+DELETE FROM TSP_UFAKT_MWH WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_ABSCHLAG_TYP_DEL @ID: deletes one row of T_ABSCHLAG_TYP (F_A_T_ABSCHLAG_TYP's Löschen through C_Delete.T_ABSCHLAG_TYP).
+DELETE FROM T_ABSCHLAG_TYP WHERE ID = @ID;

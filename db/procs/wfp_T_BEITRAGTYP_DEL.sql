@@ -1,0 +1,2 @@
+-- wfp_T_BEITRAGTYP_DEL @ID: deletes one row of T_BEITRAGTYP (F_A_T_BEITRAGTYP's Löschen through C_Delete.T_BEITRAGTYP).
+DELETE FROM T_BEITRAGTYP WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_BUNDESLAND_DEL @ID: deletes one row of T_BUNDESLAND (F_A_T_BUNDESLAND's Löschen through C_Delete.T_BUNDESLAND).
+DELETE FROM T_BUNDESLAND WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_HOLZSORTE_DEL @ID: deletes one row of T_HOLZSORTE (F_A_T_HOLZSORTE's Löschen through C_Delete.T_HOLZSORTE).
+DELETE FROM T_HOLZSORTE WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_KALAMITAET_DEL @ID: deletes one row of T_KALAMITAET (F_A_T_KALAMITAET's Löschen through C_Delete.T_KALAMITAET).
+DELETE FROM T_KALAMITAET WHERE ID = @ID;

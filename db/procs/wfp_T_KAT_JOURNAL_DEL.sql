@@ -1,0 +1,2 @@
+-- wfp_T_KAT_JOURNAL_DEL @ID: deletes one row of T_KAT_JOURNAL (F_A_T_KAT_JOURNAL's Löschen through C_Delete.T_KAT_JOURNAL).
+DELETE FROM T_KAT_JOURNAL WHERE ID = @ID;

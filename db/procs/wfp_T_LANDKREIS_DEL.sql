@@ -1,0 +1,2 @@
+-- wfp_T_LANDKREIS_DEL @ID: deletes one row of T_LANDKREIS (F_A_T_LANDKREIS's Löschen through C_Delete.T_LANDKREIS).
+DELETE FROM T_LANDKREIS WHERE ID = @ID;

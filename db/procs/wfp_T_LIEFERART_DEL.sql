@@ -1,0 +1,2 @@
+-- wfp_T_LIEFERART_DEL @ID: deletes one row of T_LIEFERART (F_A_T_LIEFERART's Löschen through C_Delete.T_LIEFERART).
+DELETE FROM T_LIEFERART WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_MASSNAHME_DEL @ID: deletes one row of T_MASSNAHME (F_A_T_MASSNAHME's Löschen through C_Delete.T_MASSNAHME).
+DELETE FROM T_MASSNAHME WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_NETTOTAGE_DEL @ID: deletes one row of T_NETTOTAGE (F_A_T_NETTOTAGE's Löschen through C_Delete.T_NETTOTAGE).
+DELETE FROM T_NETTOTAGE WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_STEUERART_DEL @ID: deletes one row of T_STEUERART (F_A_T_STEUERART's Löschen through C_Delete.T_STEUERART).
+DELETE FROM T_STEUERART WHERE ID = @ID;

@@ -1,0 +1,2 @@
+-- wfp_T_WEGEZUSTAND_DEL @pID: deletes one row of T_WEGEZUSTAND (F_A_T_WEGEZUSTAND's Löschen through C_Delete.T_WEGEZUSTAND).
+DELETE FROM T_WEGEZUSTAND WHERE ID = @pID;

@@ -1,0 +1,5 @@
+-- wfp_WARENKATALOG_DEL @ID: deletes a catalogue article with its prices and documents (C_Delete.WARENKATALOG, the node's
+-- Löschen and F_Warenkatalog).
+DELETE FROM WARENKATALOG_PREISE WHERE ID_WARENKATALOG = @ID;
+DELETE FROM WARENKATALOG_DOKUMENTE WHERE ID_WARENKATALOG = @ID;
+DELETE FROM WARENKATALOG WHERE ID = @ID;
