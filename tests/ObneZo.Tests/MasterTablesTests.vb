@@ -118,6 +118,21 @@ Public Class MasterTablesTests
     End Sub
 
     <Fact>
+    Public Sub OwnFormTable_LastRowDeletedWithLoschen_TheRowBeforeIsFocused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (NUMMER, KURZ, LANG) VALUES ('1', 'FI', 'Fichte'), ('2', 'KI', 'Kiefer')")
+        Dim focused As String = ""
+        Dim shown = InTable(Of CalneRio.F_A_T_HOLZART)("TABELLE", 23, ' the tree species, a table with its own form
+                            Sub(d)
+                                ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHolzart"), 1)
+                                AdrJobs3Tests.Click(d, "bbiLoschen")
+                                focused = AdrJobs3Tests.Field(Of Object)(d, "uctKurz").Value.ToString
+                            End Sub)
+        Assert.Contains("SI-GL-01", shown) ' asked first
+        Assert.Equal("FI", focused)
+        Assert.Equal({"FI"}, DorlaVex.C_Data.Table("SELECT KURZ FROM T_HOLZART").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub AddressCategory_SavedFromItsTableRow_IsListed()
         Dim listed As Integer
         Dim shown = InTable(Of CalneRio.F_A_T_KAT_ADRESSE)("TABELLE", 8, ' the address categories, a form over its own repository

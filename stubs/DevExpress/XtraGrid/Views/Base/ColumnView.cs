@@ -308,10 +308,10 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void RaiseHiddenEditor() { HiddenEditor?.Invoke(this, EventArgs.Empty); }
         internal void RaiseCellValueChanging(int rowHandle, GridColumn column, object value) { CellValueChanging?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value)); }
         public event EventHandler ColumnFilterChanged;
-        /// <summary>The focused row, as the grid reports it.</summary>
+        /// <summary>The focused row, as the grid reports it; when rows went from under it (the focused last row deleted), the last row.</summary>
         public int FocusedRowHandle
         {
-            get { return RowCount == 0 ? DevExpress.XtraGrid.GridControl.InvalidRowHandle : focusedRowHandle; }
+            get { int n = RowCount; return n == 0 ? DevExpress.XtraGrid.GridControl.InvalidRowHandle : Math.Min(focusedRowHandle, n - 1); }
             set
             {
                 if (RowCount == 0) value = 0; else value = Math.Max(0, Math.Min(RowCount - 1, value));
