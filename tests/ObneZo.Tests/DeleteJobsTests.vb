@@ -48,16 +48,17 @@ Public Class DeleteJobsTests
         Notice()
         Dim failures = DeleteFirstNotice(Sub(f)
                                          End Sub)
-        Assert.Empty(failures)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("SI-GL-01", Messages()) ' asked first
         Assert.Equal("0 0 0 0 0 0 1", String.Join(" ", {"BM_KOPF", "BM_HAB", "BM_KOPF_FREE", "BM_KOPF_KARTE", "BM_KOPF_GEO", "GEO_POSITION", "HAB"}.Select(Function(n) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & n).Rows(0)(0).ToString)))
     End Sub
 
     <Fact>
     Public Sub Notice_OpenInItsForm_IsNotDeleted()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the notice form's map
         Notice()
         Dim failures = DeleteFirstNotice(Sub(f) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "BM", 1, False)) ' the ribbon's Bearbeiten opens it
-        Assert.Empty(failures)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Assert.Contains("FE-GL-91", Messages())
         Assert.Equal("1 1", String.Join(" ", {"BM_KOPF", "BM_HAB"}.Select(Function(n) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & n).Rows(0)(0).ToString)))
     End Sub
