@@ -101,3 +101,9 @@ ALTER TABLE LOS_VORGABE ADD DATUM DATETIME NULL
 GO
 ALTER TABLE HOLZLAGER ADD DATUM_LAGERSTAND_AKTUALISIERUNG DATETIME NULL
 GO
+-- A district's drawing kind and tooltip on the maps of the forest management plan and of measures (F_FBW_Betriebswerk,
+-- ucOBRINO_Flache, C_OBRINO), as the forest sites' drawings have them.
+ALTER TABLE T_GEMARKUNG_GEO ADD TYP NVARCHAR(50) NULL
+GO
+ALTER TABLE T_GEMARKUNG_GEO ADD INFO NVARCHAR(255) NULL
+GO
