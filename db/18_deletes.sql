@@ -107,3 +107,16 @@ ALTER TABLE T_GEMARKUNG_GEO ADD TYP NVARCHAR(50) NULL
 GO
 ALTER TABLE T_GEMARKUNG_GEO ADD INFO NVARCHAR(255) NULL
 GO
+-- The global settings: the import and export log that its page deletes (all, or up to a date), and the report templates that
+-- its upload stores from the templates folder (F_Einstellungen; a template no longer in the folder is marked not permitted).
+CREATE TABLE LOG_IMP_EXP (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, DATUM DATETIME NULL DEFAULT (GETDATE()))
+GO
+CREATE TABLE WEB_REPORT_TEMPLATE (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_USERS INT NULL, ID_USERS_ANDERUNG INT NULL, ID_ACL INT NULL,
+    DATUM DATETIME NULL DEFAULT (GETDATE()), DATUM_ANDERUNG DATETIME NULL DEFAULT (GETDATE()), TYP NVARCHAR(50) NULL,
+    DOKUMENT NVARCHAR(255) NULL, DOKUMENT_FILE VARBINARY(MAX) NULL, IST_XML BIT NOT NULL DEFAULT 0, UNZULASSIG BIT NOT NULL DEFAULT 0)
+GO
+-- A timber list's goods from the catalogue, on the list, a lot or a pile (F_HAB_Rech_Data writes them with their sale data;
+-- the invoices made from the lists read them through HAB_WAREN_RECH_DATA).
+CREATE TABLE HAB_WAREN (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_HAB_KOPF INT NOT NULL, ID_WARENKATALOG INT NULL,
+    ID_HAB_LOS_KOPF INT NULL, ID_POLTER INT NULL)
+GO
