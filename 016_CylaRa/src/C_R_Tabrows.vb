@@ -73,7 +73,8 @@ Public Class C_R_Auftrag
         Dim dt As DataTable = C_Data.Table("SELECT ID FROM AUFTRAG_KOPF_WAREN WHERE ID_AUFTRAG_KOPF = @ID AND TYP = @TYP",
                                            {C_Data.ParBindInt32("ID", ID_KOPF), C_Data.ParBindNVarCh("TYP", 50, pTyp)})
         Dim ID_KOPF_WAREN As Integer = If(dt.Rows.Count > 0, CInt(dt.Rows(0)("ID")), 0)
-        Return C_R_Tabrows.Rows("SELECT MENGE FROM AUFTRAG_WAREN WHERE ID_AUFTRAG_KOPF_WAREN = @ID ORDER BY ID", ID_KOPF_WAREN,
+        Return C_R_Tabrows.Rows("SELECT AUFTRAG_WAREN.MENGE FROM AUFTRAG_KOPF_WAREN INNER JOIN AUFTRAG_WAREN ON AUFTRAG_WAREN.ID_AUFTRAG_KOPF = AUFTRAG_KOPF_WAREN.ID_AUFTRAG_KOPF " &
+                                "AND AUFTRAG_WAREN.TYP = AUFTRAG_KOPF_WAREN.TYP WHERE AUFTRAG_KOPF_WAREN.ID = @ID ORDER BY AUFTRAG_WAREN.ID", ID_KOPF_WAREN,
                                 {"Menge"}, {"#,##0.000"}, FixCols)
     End Function
 End Class

@@ -112,6 +112,68 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
+    Public Sub Pnrx_Users_SavesTheUsersReport()
+        Exec("INSERT INTO USERS (KURZ, LANG, LANGUAGE) VALUES (N'HUBER', N'Hans Huber', N'DE')")
+        Exec("INSERT INTO USERS (KURZ, LANG, LANGUAGE) VALUES (N'MAIER', N'Max Maier', N'DE')")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "USERS", "", "2")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("HUBER", lines)
+        Assert.Contains("Hans Huber", lines)
+        Assert.DoesNotContain("MAIER", lines)
+    End Sub
+
+    <Fact>
+    Public Sub Pnrx_Contract_SavesTheContractWithItsClientCustomerQuantitiesAndPrices()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'FBG', N'FBG Waldhof', N'Forstweg 1', N'8010', N'Graz')")
+        Exec("INSERT INTO ADR (KURZ, VORNAME, NAME, STRASSE, PLZ, ORT) VALUES (N'HOLZ', N'Anna', N'Holzer', N'Talweg 3', N'4020', N'Linz')")
+        Exec("UPDATE ACL SET ID_ADR = 1 WHERE ID = 1")
+        Exec("INSERT INTO T_ME (KURZ) VALUES (N'Fm')")
+        Exec("INSERT INTO VERTRAG_KOPF (NUMMER, DATUM_VERTRAG, ID_ADR_KU, ID_ACL_ORG) VALUES (N'V-2026-3', '2026-04-01', 2, 1)")
+        Exec("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, BEZEICHNUNG, MENGE, ID_T_ME, SELEKTION_NG) VALUES (1, N'Fichte Blochholz', 120, 1, N'FI;2a')")
+        Exec("INSERT INTO VERTRAG_PREIS (ID_VERTRAG, BEZEICHNUNG, PREIS, ID_T_ME) VALUES (1, N'Fichte B', 95.5, 1)")
+        Exec("INSERT INTO VERTRAG_PREIS (ID_VERTRAG, BEZEICHNUNG, PREIS, ID_T_ME, NICHT_DRUCKEN) VALUES (1, N'Intern', 1, 1, 1)")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "VERTRAG", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("Vertrag V-2026-3", lines)
+        Assert.Contains("FBG Waldhof", lines)
+        Assert.Contains("4020 Linz", lines)
+        Assert.Contains("Anna Holzer", lines)
+        ' Each line of quantities and prices with its unit and its selection (C_R_Vertrag.GenTableSelectionTexts).
+        Assert.Contains("Fichte Blochholz" & vbTab & "120" & vbTab & "Fm" & vbTab & "FI", lines)
+        Assert.Contains("2a", lines)
+        Assert.Contains("Fichte B" & vbTab & "95,5" & vbTab & "Fm" & vbTab, lines)
+        Assert.DoesNotContain(lines, Function(l) l.StartsWith("Intern"))
+    End Sub
+
+    <Fact>
+    Public Sub Pnrx_WorkOrder_SavesTheOrderWithTheGoodsOfItsType()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'GEM', N'Gemeinde Au', N'Platz 1', N'6874', N'Au')")
+        Exec("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ADR_AUFTRAGGEBER, ID_ACL) VALUES (N'A-77', N'Durchforstung Au', 1, 1)")
+        Exec("INSERT INTO AUFTRAG_KOPF_WAREN (ID_AUFTRAG_KOPF, TYP, NETTOPREIS) VALUES (1, N'ANGEBOT', 1250)")
+        Exec("INSERT INTO AUFTRAG_KOPF_WAREN (ID_AUFTRAG_KOPF, TYP, NETTOPREIS) VALUES (1, N'KALKUL', 999)")
+        Exec("INSERT INTO AUFTRAG_WAREN (ID_AUFTRAG_KOPF, TYP, MENGE) VALUES (1, N'ANGEBOT', 12.5)")
+        Exec("INSERT INTO AUFTRAG_WAREN (ID_AUFTRAG_KOPF, TYP, MENGE) VALUES (1, N'KALKUL', 7)")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "AUFTRAG", "", "1", "ANGEBOT")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("A-77", lines)
+        Assert.Contains("Durchforstung Au", lines)
+        Assert.Contains("Gemeinde Au", lines)
+        Assert.Contains("1.250,00", lines)
+        ' The goods rows of the offer only (C_R_Auftrag.GenTabrowWaren).
+        Assert.Contains("12,500", lines)
+        Assert.DoesNotContain("7,000", lines)
+    End Sub
+
+    <Fact>
     Public Sub WrongArgumentCount_ShowsItsMessageAndEndsWithOne()
         Dim r = Run(_connStr, "1")
 

@@ -7,7 +7,7 @@ namespace DevExpress.XtraReports.UserDesigner
 {
     /// <summary>The report designer, a plain window: it lists the report's bands and controls (a control's text can be
     /// edited in its row) and saves the layout as XML through the report storage (ReportStorageExtension) to the file
-    /// the layout came from.</summary>
+    /// the layout came from, or that the user names for a new report.</summary>
     public class XRDesignRibbonForm : DevExpress.XtraBars.Ribbon.RibbonForm
     {
         readonly ListView list = new ListView { View = View.Details, Dock = DockStyle.Fill, FullRowSelect = true, LabelEdit = false };
@@ -32,10 +32,18 @@ namespace DevExpress.XtraReports.UserDesigner
             DesignMdiController.OnDesignPanelLoaded(new DesignerLoadedEventArgs(new XRDesignerHost(report)));
         }
 
-        /// <summary>Writes the layout through the global report storage, or as XML when none is registered.</summary>
+        /// <summary>Writes the layout through the global report storage, or as XML when none is registered; a new report
+        /// (no file yet) asks for its file first, in the folder of the report storage (StorageOptions.RootDirectory).</summary>
         public void SaveReport()
         {
-            if (Report == null || string.IsNullOrEmpty(Report.SourceUrl)) return;
+            if (Report == null) return;
+            if (string.IsNullOrEmpty(Report.SourceUrl))
+                using (var dialog = new SaveFileDialog { Filter = "Report (*.repx)|*.repx", DefaultExt = "repx", FileName = Report.Name,
+                                                         InitialDirectory = DevExpress.XtraReports.Configuration.Settings.Default.StorageOptions.RootDirectory })
+                {
+                    if (dialog.ShowDialog(this) != DialogResult.OK) return;
+                    Report.SourceUrl = dialog.FileName;
+                }
             var ext = DevExpress.XtraReports.Extensions.ReportStorageExtension.Global;
             if (ext != null) ext.SetData(Report, Report.SourceUrl); else Report.SaveLayoutToXml(Report.SourceUrl);
         }

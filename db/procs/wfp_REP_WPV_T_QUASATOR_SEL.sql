@@ -1,0 +1,8 @@
+-- wfp_REP_WPV_T_QUASATOR_SEL: the forest sites of the forest-care contracts' planned measures for the contract report
+-- (026 R_WPV01, detail of wfp_REP_WPV_KOPF_SEL by WPV_KOPF_ID; the report passes no parameter): each site once a
+-- contract, with its site keys, place and area.
+SELECT DISTINCT WPV_PLAN.ID_WPV_KOPF AS WPV_KOPF_ID, T_QUASATOR.ID, T_QUASATOR.WO1, T_QUASATOR.WO2, T_QUASATOR.WO3,
+       T_QUASATOR.WO4, T_QUASATOR.WO5, T_QUASATOR.WO6, T_QUASATOR.ORTSNAME, T_QUASATOR.HEKTAR
+FROM WPV_PLAN_T_QUASATOR
+INNER JOIN WPV_PLAN ON WPV_PLAN.ID = WPV_PLAN_T_QUASATOR.ID_WPV_PLAN
+INNER JOIN T_QUASATOR ON T_QUASATOR.ID = WPV_PLAN_T_QUASATOR.ID_T_QUASATOR
