@@ -63,4 +63,47 @@ Public Class ReportJobsTests
         Assert.Equal({"Kundenliste", "Huber", "Ulm", "Müller", "Bonn"}, printed) ' Maier, no customer, not listed
     End Sub
 
+    <Fact>
+    Public Sub CustomReports_Neu_OpensAnEmptyDesignerWhoseSpeichernWritesTheLayoutToTheFileNamed()
+        Dim target = Path.Combine(_dir, "Holzliste.repx")
+        Dim stage As String = ""
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                               If d IsNot Nothing Then ' the save dialog, answered with the test's file as its Save button leaves it
+                                   Dim o = LogistikJobsTests.M(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                   GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {target})
+                                   GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                   d.DialogResult = DialogResult.OK
+                                   stage = "saved"
+                                   Exit Sub
+                               End If
+                               Dim designer = Application.OpenForms.OfType(Of DevExpress.XtraReports.UserDesigner.XRDesignRibbonForm)().FirstOrDefault(Function(w) w.Visible)
+                               If designer Is Nothing Then Exit Sub
+                               If stage = "" Then
+                                   stage = "design"
+                                   Dim save = designer.Controls.OfType(Of Button).First(Function(b) b.Text = "Speichern")
+                                   designer.BeginInvoke(New Action(Sub() save.PerformClick()))
+                               Else ' saved, or no dialog came
+                                   t.Stop()
+                                   designer.Close()
+                               End If
+                           End Sub
+        Dim failures As List(Of String)
+        Try
+            failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "REPORT_CUSTOM")
+                                        t.Start()
+                                        LogistikJobsTests.Click(f, "bbiNeu")
+                                        Return New List(Of String)
+                                    End Function)
+        Finally
+            t.Dispose()
+        End Try
+        Assert.Empty(failures)
+        Assert.Equal("saved", stage)
+        Assert.True(File.Exists(target))
+        Assert.True(CylaRa.C_Reports.IsNewXmlTemplate(target))
+    End Sub
+
 End Class

@@ -80,6 +80,13 @@ namespace DevExpress.XtraTreeList
         public event EventHandler<BeforeDropNodeEventArgs> BeforeDropNode;
         public event EventHandler<CellValueChangedEventArgs> CellValueChanged;
         public event CancelEventHandler ShowingEditor;
+        /// <summary>A double click lets the mouse go before its handlers run: the press holds it (under X11 for the whole
+        /// screen), and a handler that waits for another program's window would leave that window without input.</summary>
+        protected override void OnDoubleClick(EventArgs e)
+        {
+            Capture = false;
+            base.OnDoubleClick(e);
+        }
         /// <summary>A right click opens the node menu (or an empty user menu off the nodes) once PopupMenuShowing has filled it.</summary>
         protected override void OnMouseUp(MouseEventArgs e)
         {
