@@ -174,6 +174,31 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
+    Public Sub Pnrx_ForestCareContract_SavesTheContractWithItsPlanProofAndPlots()
+        Exec("INSERT INTO ADR (KURZ, VORNAME, NAME, STRASSE, PLZ, ORT) VALUES (N'WALD', N'Eva', N'Wald', N'Bergweg 2', N'6800', N'Feldkirch')")
+        Exec("INSERT INTO T_MASSNAHME (KURZ, LANG) VALUES (N'DF', N'Durchforstung')")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_ACL) VALUES (N'WPV-9', 1, 1)")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ACL) VALUES (N'WPV-10', 1)")
+        Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF, ID_T_MASSNAHME, ORTSNAME) VALUES (1, 1, N'Hangwald')")
+        Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF, ORTSNAME) VALUES (2, N'Talgrund')")
+        Exec("INSERT INTO WPV_NACHWEIS (ID_WPV_KOPF, NUMMER_RECH) VALUES (1, N'R-5')")
+        Exec("INSERT INTO T_GEMARKUNG (KURZ, GEMARKUNG, FLURSTUECK) VALUES (N'AU', N'Au', N'12/3')")
+        Exec("INSERT INTO WPV_PLAN_T_GEMARKUNG (ID_WPV_PLAN, ID_T_GEMARKUNG) VALUES (1, 1)")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "WPV01", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("WPV-9", lines)
+        Assert.Contains("Eva Wald, Bergweg 2 ,6800 Feldkirch", lines)
+        ' The other contract's plan line is not in this one's (the plan, proof and plot queries take no id: the relation picks).
+        Assert.Single(lines, Function(l) l.Contains(vbTab & "Hangwald" & vbTab & "Durchforstung"))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("Talgrund"))
+        Assert.Single(lines, Function(l) l.Contains(vbTab & "R-5" & vbTab))
+        Assert.Single(lines, Function(l) l.Contains("Au" & vbTab & "12/3"))
+    End Sub
+
+    <Fact>
     Public Sub WrongArgumentCount_ShowsItsMessageAndEndsWithOne()
         Dim r = Run(_connStr, "1")
 

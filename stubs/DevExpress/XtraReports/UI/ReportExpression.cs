@@ -194,6 +194,11 @@ namespace DevExpress.XtraReports.UI
                 case "trim": return IsNull(args[0]) ? null : Str(args[0]).Trim();
                 case "concat": return string.Concat(args.Select(Str));
                 case "tostr": return Str(args[0]);
+                case "len": return IsNull(args[0]) ? null : (object)Str(args[0]).Length;
+                case "substring":
+                    if (IsNull(args[0])) return null;
+                    var text = Str(args[0]); var start = (int)Num(args[1]);
+                    return args.Count > 2 ? text.Substring(start, Math.Min((int)Num(args[2]), text.Length - start)) : text.Substring(start);
                 case "now": return DateTime.Now;
                 case "today": return DateTime.Today;
                 case "formatstring": return string.Format(Str(args[0]), args.Skip(1).Select(a => IsNull(a) ? null : a).ToArray());
