@@ -7,25 +7,28 @@ namespace Microsoft.Data.SqlClient
 {
     internal static class TSqlOrderBy
     {
-        /// <summary>SELECT t.X, ... ORDER BY X: the ORDER BY names t.X.</summary>
+        /// <summary>SELECT t.X, ... ORDER BY X: the ORDER BY names t.X (after a UNION its place in the select list).</summary>
         internal static string Rewrite(string sql)
         {
             if (sql == null) return sql;
             int select = -1, from = -1, order = -1;
+            bool compound = false;
             foreach (var (word, at) in TopLevelWords(sql))
             {
                 if (word == "SELECT" && select < 0) select = at;
                 else if (word == "FROM" && select >= 0 && from < 0) from = at;
                 else if (word == "ORDER") order = at;
-                else if (word == "UNION" || word == "EXCEPT" || word == "INTERSECT") return sql;
+                else if (word == "UNION" || word == "EXCEPT" || word == "INTERSECT") compound = true;
             }
             if (new List<string>(TopLevelSplit(sql.Trim().TrimEnd(';'), ';')).Count > 1) return sql;
             if (select < 0 || from < 0 || order < from) return sql;
             var columns = new Dictionary<string, string>(System.StringComparer.OrdinalIgnoreCase);
+            int place = 0;
             foreach (string item in TopLevelSplit(sql.Substring(select + 6, from - select - 6), ','))
             {
+                place++;
                 var m = Regex.Match(item, @"^\s*(\w+)\.(\w+)\s*$");
-                if (m.Success) columns[m.Groups[2].Value] = m.Value.Trim();
+                if (m.Success) columns[m.Groups[2].Value] = compound ? place.ToString() : m.Value.Trim();
             }
             if (columns.Count == 0) return sql;
             string tail = Regex.Replace(sql.Substring(order), @"(?<![\w.@\u0027])(\w+)(?![\w.(\u0027])",

@@ -74,6 +74,45 @@ Public Class ObneZoLagerTests
         Assert.Equal(Today, CDate(t.Rows(0)("DATUM_BUCHUNG")).Date)
     End Sub
     <Fact>
+    Public Sub F_Lager_Kopf_Add_FromTheSourceStorePicked_BooksIntoTheStore()
+        For Each s In {"INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+                       "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_HAB_AUSWAHL) VALUES (N'Quelle', 1, 0), (N'Ziel', 1, 1)",
+                       "INSERT INTO TSP_LAGER_VERBINDUNG (ID_T_LAGER_VON, ID_T_LAGER_ZU) VALUES (1, 2)",
+                       "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
+                       "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (2, 1)",
+                       "INSERT INTO LAGERBUCHUNG_KOPF (ID_T_LAGER, ID_ACL) VALUES (2, 1)",
+                       "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        Dim offered As String = ""
+        ' Store 2's booking header 1: Hinzufügen offers its source stores (the harvest entry, id 0, first); Quelle is picked.
+        AdrJobs3Tests.WithSteps(Sub() AsUser(Sub()
+                                                 Using f As New Global.ObneZo.F_Lager_Kopf()
+                                                     f.Run(1, 2, False)
+                                                 End Using
+                                             End Sub),
+            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) CType(LogistikJobsTests.M(w, "sbAdd"), DevExpress.XtraEditors.SimpleButton).PerformClick()),
+            AdrJobs3Tests.StepOn(Of ObraBex.GridHelp)(Sub(h)
+                                                          Dim gv = CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                          offered = gv.GetRowCellValue(0, "ID").ToString & "," & gv.GetRowCellValue(1, "ID").ToString
+                                                          gv.FocusedRowHandle = 1
+                                                          CType(LogistikJobsTests.M(h, "bOK"), Windows.Forms.Button).PerformClick()
+                                                      End Sub),
+            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
+                                                                       LogistikJobsTests.Click(w, "bbiNeu")
+                                                                       Typed(LogistikJobsTests.M(w, "uchQualitat"), "Fichte")
+                                                                       Typed(LogistikJobsTests.M(w, "ucnMenge1"), "4")
+                                                                       LogistikJobsTests.Click(w, "bbiSpeichern")
+                                                                       w.Close()
+                                                                   End Sub),
+            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) w.Close()))
+        Assert.Equal("0,1", offered)
+        Dim t = DorlaVex.C_Data.Table("SELECT Z.ID_T_LAGER, Z.MENGE_ZUGANG, A.ID_T_LAGER LAGER_VON FROM LAGERBUCHUNG_VON_ZU" &
+                                      " INNER JOIN LAGERBUCHUNG Z ON Z.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_ZU INNER JOIN LAGERBUCHUNG A ON A.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_VON")
+        Assert.Equal("2|4|1", String.Join("|", CInt(t.Rows(0)(0)), CDec(t.Rows(0)(1)), CInt(t.Rows(0)(2))))
+    End Sub
+
+    <Fact>
     Public Sub F_Rech_Waren_Forderung_ListsTheProofsNotYetInvoiced_ReturnsTheCheckedOnes()
         For Each s In {"INSERT INTO ADR_FOERDER (DIENSTLEISTER_SATZ) VALUES (12.5)",
                        "INSERT INTO FOERDER_KOPF (NUMMER, ID_ADR_FOERDER, ID_ACL_ORG) VALUES (N'F-1', 1, 1)",
