@@ -84,7 +84,7 @@ namespace DevExpress.XtraGrid
         ColumnView View { get { return mainView as ColumnView; } }
         int RowHeight { get { return Font.Height + 6; } }
         /// <summary>The data row under a client point, or InvalidRowHandle (header or empty space).</summary>
-        internal int RowAt(Point pt) { pt.Y -= FindPanelHeight; int row = topRow + pt.Y / RowHeight - 1; return pt.Y >= RowHeight && View != null && row < View.RowCount ? row : InvalidRowHandle; }
+        internal int RowAt(Point pt) { pt.Y -= FindPanelHeight; if (pt.Y < RowHeight || View == null) return InvalidRowHandle; var line = Lines().ElementAt(pt.Y / RowHeight - 1); return line.detail == null && line.row < View.RowCount ? line.row : InvalidRowHandle; }
         /// <summary>The visible column under a client x, or null.</summary>
         internal GridColumn ColumnAt(int x)
         {
@@ -110,9 +110,41 @@ namespace DevExpress.XtraGrid
 
         Rectangle CellBounds(int rowHandle, GridColumn column)
         {
-            int x = 0;
-            foreach (var c in View.VisibleColumns) { if (c == column) break; x += c.Width; }
-            return new Rectangle(x, FindPanelHeight + (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
+            var view = EditView;
+            int x = view == View ? 0 : DetailIndent;
+            foreach (var c in view.VisibleColumns) { if (c == column) break; x += c.Width; }
+            int line = Lines().Take(VisibleRowCount).TakeWhile(l => view == View ? l.detail != null || l.row != rowHandle : l.detail != view || l.detailRow != rowHandle).Count();
+            return new Rectangle(x, FindPanelHeight + (line + 1) * RowHeight, column.Width, RowHeight);
+        }
+
+        // Detail views: an expanded master row is followed by its detail view's header line and rows, indented.
+        const int DetailIndent = 16;
+        /// <summary>The lines from the top row on: a row of the view (detail null), or the header (detailRow -1) or a row of the
+        /// detail view under its master row; past the last row, the handles that would follow.</summary>
+        IEnumerable<(int row, GridView detail, int detailRow)> Lines()
+        {
+            for (int row = topRow; ; row++)
+            {
+                yield return (row, null, 0);
+                var detail = (View as GridView)?.ExpandedDetail(row);
+                if (detail != null) for (int d = -1; d < detail.RowCount; d++) yield return (row, detail, d);
+            }
+        }
+        /// <summary>Draws a detail view's header line (detailRow -1) or one of its rows.</summary>
+        void DrawDetailLine(Graphics g, GridView detail, int detailRow, int y)
+        {
+            var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis;
+            if (detailRow >= 0 && detailRow == detail.FocusedRowHandle) g.FillRectangle(SystemBrushes.ControlLight, DetailIndent, y, detail.VisibleColumns.Sum(c => c.Width), RowHeight);
+            int x = DetailIndent;
+            foreach (var c in detail.VisibleColumns)
+            {
+                var r = new Rectangle(x, y, c.Width, RowHeight);
+                var check = detailRow < 0 ? null : CheckItem(detail, detailRow, c);
+                if (detailRow < 0) { g.FillRectangle(SystemBrushes.Control, r); g.DrawRectangle(SystemPens.ControlDark, r); TextRenderer.DrawText(g, c.GetCaption(), Font, r, ForeColor, flags); }
+                else if (check != null) { int side = Math.Min(13, RowHeight - 4); ControlPaint.DrawCheckBox(g, new Rectangle(r.X + (r.Width - side) / 2, r.Y + (r.Height - side) / 2, side, side), IsChecked(detail.GetRowCellValue(detailRow, c), check) ? ButtonState.Checked | ButtonState.Flat : ButtonState.Flat); }
+                else TextRenderer.DrawText(g, detail.GetRowCellDisplayText(detailRow, c), Font, r, ForeColor, flags);
+                x += c.Width;
+            }
         }
 
         protected override void OnPaint(PaintEventArgs e)
@@ -133,9 +165,12 @@ namespace DevExpress.XtraGrid
                 TextRenderer.DrawText(g, c.GetCaption(), Font, r, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
                 x += c.Width;
             }
-            for (int row = topRow; row < Math.Min(view.RowCount, topRow + VisibleRowCount); row++)
+            int line = 0;
+            foreach (var (row, detail, detailRow) in Lines().Take(VisibleRowCount))
             {
-                int y = (row - topRow + 1) * RowHeight;
+                int y = ++line * RowHeight;
+                if (detail != null) { DrawDetailLine(g, detail, detailRow, y); continue; }
+                if (row >= view.RowCount) break;
                 bool focused = row == view.FocusedRowHandle;
                 if (focused) g.FillRectangle(SystemBrushes.Highlight, 0, y, x, RowHeight);
                 int cx = 0;
@@ -144,7 +179,7 @@ namespace DevExpress.XtraGrid
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
                     var style = (view as GridView)?.RaiseRowCellStyle(row, c);
                     if (!focused && style != null && !style.BackColor.IsEmpty) using (var b = new SolidBrush(style.BackColor)) g.FillRectangle(b, r);
-                    var check = CheckItem(row, c);
+                    var check = CheckItem(view, row, c);
                     if (check != null)
                     {
                         int side = Math.Min(13, RowHeight - 4);
@@ -158,7 +193,19 @@ namespace DevExpress.XtraGrid
                     TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
                     cx += c.Width;
                 }
+                if (IsMasterRow(row)) DrawExpandButton(g, y, ((GridView)view).GetMasterRowExpanded(row));
             }
+        }
+        /// <summary>Whether a row of the main view has detail rows to show (its table has a child relation).</summary>
+        bool IsMasterRow(int row) { return View is GridView g && g.OptionsDetail.EnableMasterViewMode && g.GetRelationCount(row) > 0; }
+        /// <summary>The button at a master row's left: a plus to show its detail rows, a minus to hide them.</summary>
+        void DrawExpandButton(Graphics g, int y, bool expanded)
+        {
+            var b = new Rectangle(3, y + (RowHeight - 9) / 2, 8, 8);
+            g.FillRectangle(SystemBrushes.Window, b);
+            g.DrawRectangle(SystemPens.ControlDark, b);
+            g.DrawLine(SystemPens.ControlText, b.X + 2, b.Y + 4, b.X + 6, b.Y + 4);
+            if (!expanded) g.DrawLine(SystemPens.ControlText, b.X + 4, b.Y + 2, b.X + 4, b.Y + 6);
         }
 
         protected override void OnMouseDown(MouseEventArgs e)
@@ -177,11 +224,25 @@ namespace DevExpress.XtraGrid
                 if (menu != null) menu.ShowPopup(this, e.Location);
                 return;
             }
-            int row = topRow + e.Y / RowHeight - 1;
+            var line = Lines().ElementAt(e.Y / RowHeight - 1);
+            // A click on a detail row focuses its master row and it, and opens the editor of its cell there.
+            if (line.detail != null)
+            {
+                view.SetFocusedRowFromGrid(line.row);
+                if (line.detailRow < 0) return;
+                line.detail.FocusedRowHandle = line.detailRow;
+                int dx = e.X - DetailIndent;
+                var dcell = line.detail.VisibleColumns.FirstOrDefault(c => (dx -= c.Width) < 0);
+                if (e.Button == MouseButtons.Left && dx < 0 && dcell != null) ShowEditor(line.detail, line.detailRow, dcell);
+                Invalidate();
+                return;
+            }
+            int row = line.row;
             // The line below the last row of an editable view with a new item row at the bottom adds a row there.
             if (row == view.RowCount && view is GridView nv && nv.OptionsView.NewItemRowPosition == NewItemRowPosition.Bottom && nv.Editable) nv.AddNewRow();
             if (row >= view.RowCount) return;
             view.SetFocusedRowFromGrid(row);
+            if (e.Button == MouseButtons.Left && e.X < DetailIndent && IsMasterRow(row)) { var master = (GridView)view; master.SetMasterRowExpanded(row, !master.GetMasterRowExpanded(row)); return; }
             if (!(view is GridView gv)) return;
             // With multi-select a click selects the row alone, a Ctrl+click (or, with check boxes, a click on the row's box, which
             // is the row here) adds it to the selection or takes it out.
@@ -208,6 +269,7 @@ namespace DevExpress.XtraGrid
         public event KeyEventHandler EditorKeyDown;
         public event KeyPressEventHandler EditorKeyPress;
         public event EventHandler<ViewOperationEventArgs> ViewRegistered;
+        internal void RaiseViewRegistered(BaseView view) { ViewRegistered?.Invoke(this, new ViewOperationEventArgs(view)); }
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
@@ -286,10 +348,10 @@ namespace DevExpress.XtraGrid
         internal DevExpress.XtraEditors.BaseEdit ActiveEditor { get { return editor; } }
         static readonly DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit boolEdit = new DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit();
         /// <summary>The check editor settings of a check cell: the column's check edit, or a default one for a Boolean field.</summary>
-        DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit CheckItem(int rowHandle, GridColumn column)
+        DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit CheckItem(ColumnView view, int rowHandle, GridColumn column)
         {
             if (column.ColumnEdit != null) return column.ColumnEdit as DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit;
-            var pd = View.GetRow(rowHandle) == null ? null : TypeDescriptor.GetProperties(View.GetRow(rowHandle)).Find(column.FieldName, true);
+            var pd = view.GetRow(rowHandle) == null ? null : TypeDescriptor.GetProperties(view.GetRow(rowHandle)).Find(column.FieldName, true);
             return pd != null && pd.PropertyType == typeof(bool) ? boolEdit : null;
         }
         bool IsChecked(object value, DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit item) { return Equals(value, item.ValueChecked) || value != null && !(value is DBNull) && Convert.ToString(value) == Convert.ToString(item.ValueChecked); }
@@ -300,16 +362,19 @@ namespace DevExpress.XtraGrid
             View.FocusedColumn = column;
             ShowEditor(rowHandle, column);
         }
-        internal void ShowEditor(int rowHandle, GridColumn column)
+        internal void ShowEditor(int rowHandle, GridColumn column) { ShowEditor(View, rowHandle, column); }
+        /// <summary>The view whose cell is edited: the main view or a detail view.</summary>
+        ColumnView editView;
+        ColumnView EditView { get { return editView ?? View; } }
+        internal void ShowEditor(ColumnView view, int rowHandle, GridColumn column)
         {
-            var view = View;
             if (view == null || column == null || !view.IsValidRowHandle(rowHandle) || !column.Visible) return;
             if (!view.Editable || !column.OptionsColumn.AllowEdit || column.OptionsColumn.ReadOnly) return;
             CloseEditor();
             if (view.FocusedColumn != column) view.FocusedColumn = column;
             if (!view.RaiseShowingEditor()) return;
-            editColumn = column; editRow = rowHandle;
-            var check = CheckItem(rowHandle, column);
+            editView = view; editColumn = column; editRow = rowHandle;
+            var check = CheckItem(view, rowHandle, column);
             if (check != null) { ToggleCheck(check); return; }
             editor = column.ColumnEdit?.CreateEditor() as DevExpress.XtraEditors.TextEdit ?? new DevExpress.XtraEditors.TextEdit();
             var edit = (DevExpress.XtraEditors.TextEdit)editor;
@@ -336,20 +401,20 @@ namespace DevExpress.XtraGrid
         /// <summary>A check cell takes the other of its item's checked and unchecked values, as a click on its box gives it.</summary>
         void ToggleCheck(DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit item)
         {
-            object old = View.GetRowCellValue(editRow, editColumn);
+            object old = EditView.GetRowCellValue(editRow, editColumn);
             object value = IsChecked(old, item) ? item.ValueUnchecked : item.ValueChecked;
             if (Commit(old, value, item)) item.RaiseCheckedChanged(this);
-            View.RaiseHiddenEditor();
+            EditView.RaiseHiddenEditor();
         }
         /// <summary>The editor's value goes to the cell through EditValueChanging of its settings and ValidatingEditor; false when refused.</summary>
         bool Commit(object old, object value, DevExpress.XtraEditors.Repository.RepositoryItem item)
         {
             var changing = new DevExpress.XtraEditors.Controls.ChangingEventArgs(old, value);
-            if (item is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit) { item.RaiseEditValueChanging(this, changing); if (!changing.Cancel) View.RaiseCellValueChanging(editRow, editColumn, value); }
+            if (item is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit) { item.RaiseEditValueChanging(this, changing); if (!changing.Cancel) EditView.RaiseCellValueChanging(editRow, editColumn, value); }
             if (changing.Cancel) return false;
-            var valid = View.RaiseValidatingEditor(changing.NewValue);
+            var valid = EditView.RaiseValidatingEditor(changing.NewValue);
             if (!valid.Valid) return false;
-            View.SetRowCellValue(editRow, editColumn, valid.Value);
+            EditView.SetRowCellValue(editRow, editColumn, valid.Value);
             if (item is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit) item.RaiseEditValueChanged(this);
             return true;
         }
@@ -359,11 +424,11 @@ namespace DevExpress.XtraGrid
             var box = (DevExpress.XtraEditors.TextEdit)editor;
             editor = null;
             // Emptied text is no value in a cell that is not text.
-            object value = box.EditValue is string t && t == "" && View?.GetRowCellValue(editRow, editColumn) is object o && !(o is string) ? DBNull.Value : box.EditValue ?? DBNull.Value;
-            if (View != null && box.IsModified) Commit(View.GetRowCellValue(editRow, editColumn), value, null);
+            object value = box.EditValue is string t && t == "" && EditView?.GetRowCellValue(editRow, editColumn) is object o && !(o is string) ? DBNull.Value : box.EditValue ?? DBNull.Value;
+            if (EditView != null && box.IsModified) Commit(EditView.GetRowCellValue(editRow, editColumn), value, null);
             Controls.Remove(box);
             box.Dispose();
-            View?.RaiseHiddenEditor();
+            EditView?.RaiseHiddenEditor();
         }
     }
 }

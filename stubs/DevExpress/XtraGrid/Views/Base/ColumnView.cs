@@ -64,8 +64,10 @@ namespace DevExpress.XtraGrid.Views.Base
         // Rows: a row handle is the index of the row in the DataSource's list (in the rows the find text leaves).
         internal IList DataList
         {
-            get { var src = GridControl == null ? null : GridControl.DataSource; return src == null ? null : FindRows(System.Windows.Forms.ListBindingHelper.GetList(src) as IList, src); }
+            get { var src = DetailSource ?? (GridControl == null ? null : GridControl.DataSource); return src == null ? null : FindRows(System.Windows.Forms.ListBindingHelper.GetList(src) as IList, src); }
         }
+        /// <summary>A detail view's rows: the child rows of its master row (else the grid's DataSource).</summary>
+        internal object DetailSource { get; set; }
 
         /// <summary>The find panel's text (GridView.FindFilterText); empty: every row.</summary>
         internal virtual string FindText { get { return ""; } }
@@ -108,7 +110,7 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>A row handle is the row's index in the DataSource's list, so the focused handle is the index.</summary>
         public int GetFocusedDataSourceRowIndex() { return FocusedRowHandle < 0 ? -1 : FocusedRowHandle; }
         /// <summary>The list the view shows: a table's default view, else the grid's DataSource.</summary>
-        public object DataSource { get { var ds = GridControl == null ? null : GridControl.DataSource; var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
+        public object DataSource { get { var ds = DetailSource ?? (GridControl == null ? null : GridControl.DataSource); var t = ds as DataTable; return t != null ? t.DefaultView : ds; } }
         public object GetFocusedRow() { return GetRow(FocusedRowHandle); }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
         /// <summary>The row object of the focused row (a DataRowView for a DataTable source), or null.</summary>
@@ -374,7 +376,7 @@ namespace DevExpress.XtraGrid.Views.Base
 
         public bool IsEditing { get { return GridControl != null && GridControl.IsEditing; } }
         public object EditingValue { get { return GetRowCellValue(FocusedRowHandle, FocusedColumn); } }
-        public void ShowEditor() { if (GridControl != null) GridControl.ShowEditor(FocusedRowHandle, FocusedColumn); }
+        public void ShowEditor() { if (GridControl != null) GridControl.ShowEditor(this, FocusedRowHandle, FocusedColumn); }
         public void CloseEditor() { if (GridControl != null) GridControl.CloseEditor(); }
         /// <summary>Writes the open in-place editor's value to the row (closing the editor does that here).</summary>
         public void PostEditor() { CloseEditor(); }

@@ -86,17 +86,35 @@ namespace DevExpress.XtraGrid.Views.Grid
         internal void RaiseRowClick(RowClickEventArgs e) { RowClick?.Invoke(this, e); }
         public event EventHandler<RowCellClickEventArgs> RowCellClick;
         internal void RaiseRowCellClick(RowCellClickEventArgs e) { RowCellClick?.Invoke(this, e); }
-        /// <summary>Merging, previews, detail rows and the customization form are not rebuilt; handlers are kept.</summary>
+        /// <summary>Merging, previews and the customization form are not rebuilt (MasterRowExpanding is not raised); handlers are kept.</summary>
         public event EventHandler<CellMergeEventArgs> CellMerge;
         public event EventHandler<RowObjectCustomDrawEventArgs> CustomDrawRowPreview;
         public event EventHandler<RowHeightEventArgs> MeasurePreviewHeight;
         public event EventHandler<CustomMasterRowEventArgs> MasterRowExpanded;
         public event EventHandler<MasterRowCanExpandEventArgs> MasterRowExpanding;
         public event EventHandler HideCustomizationForm;
-        /// <summary>Detail rows are not shown; expanding a data row raises MasterRowExpanded.</summary>
+        /// <summary>Expands a data row's first relation.</summary>
         public void ExpandMasterRow(int rowHandle) { ExpandMasterRow(rowHandle, 0); }
-        /// <summary>Expanding a data row's relation (one of GetRelationCount) raises MasterRowExpanded with it.</summary>
-        public void ExpandMasterRow(int rowHandle, int relationIndex) { if (IsValidRowHandle(rowHandle) && relationIndex >= 0) MasterRowExpanded?.Invoke(this, new CustomMasterRowEventArgs(rowHandle, relationIndex)); }
+        /// <summary>Expanding a data row's relation (one of GetRelationCount) opens its detail view (a grid view of the row's
+        /// child rows, registered with the grid, drawn under the row) and raises MasterRowExpanded with it.</summary>
+        public void ExpandMasterRow(int rowHandle, int relationIndex)
+        {
+            if (!IsValidRowHandle(rowHandle) || relationIndex < 0) return;
+            var drv = GetRow(rowHandle) as System.Data.DataRowView;
+            if (drv != null && relationIndex < GetRelationCount(rowHandle) && GetDetailView(rowHandle, relationIndex) == null)
+            {
+                var detail = new GridView { GridControl = GridControl, DetailSource = drv.CreateChildView(drv.Row.Table.ChildRelations[relationIndex]) };
+                detail.PopulateColumns(detail.DetailSource);
+                details[rowHandle] = Tuple.Create(drv.Row, relationIndex, detail);
+                GridControl?.RaiseViewRegistered(detail);
+                LayoutChanged();
+            }
+            MasterRowExpanded?.Invoke(this, new CustomMasterRowEventArgs(rowHandle, relationIndex));
+        }
+        /// <summary>The open detail views by master row handle: the master row, the relation and the view.</summary>
+        readonly Dictionary<int, Tuple<System.Data.DataRow, int, GridView>> details = new Dictionary<int, Tuple<System.Data.DataRow, int, GridView>>();
+        /// <summary>The open detail view under a master row (the row still at that handle), or null.</summary>
+        internal GridView ExpandedDetail(int rowHandle) { return details.TryGetValue(rowHandle, out var d) && ReferenceEquals(GetDataRow(rowHandle), d.Item1) ? d.Item3 : null; }
         /// <summary>The number of child relations of the row's table (a DataRowView's); 0 for other rows.</summary>
         public int GetRelationCount(int rowHandle) { var drv = GetRow(rowHandle) as System.Data.DataRowView; return drv == null ? 0 : drv.Row.Table.ChildRelations.Count; }
         public void MakeRowVisible(int rowHandle, bool invalidate) { if (GridControl != null && IsValidRowHandle(rowHandle)) GridControl.FocusRow(rowHandle); }
@@ -165,10 +183,10 @@ namespace DevExpress.XtraGrid.Views.Grid
         public object GetGroupRowValue(int rowHandle) { return null; }
         /// <summary>Adds a row to the DataSource's list (a DataView adds an uncommitted DataRowView) and focuses it.</summary>
         public void AddNewRow() { var l = DataList as System.ComponentModel.IBindingList; if (l == null || !l.AllowNew) return; l.AddNew(); LayoutChanged(); FocusedRowHandle = l.Count - 1; InitNewRow?.Invoke(this, new InitNewRowEventArgs(FocusedRowHandle)); }
-        /// <summary>The open detail view of a row; this stand-in shows no detail views.</summary>
-        public BaseView GetDetailView(int rowHandle, int relationIndex) { return null; }
+        /// <summary>The open detail view of a row's relation, or null when the row is not expanded.</summary>
+        public BaseView GetDetailView(int rowHandle, int relationIndex) { var d = ExpandedDetail(rowHandle); return d != null && details[rowHandle].Item2 == relationIndex ? d : null; }
         /// <summary>Grouping is kept on the columns (GroupIndex) but the stand-in shows only data rows, in order: a visible
-        /// index is a row handle, no row has a parent group row or children; group expanding and master rows do nothing.</summary>
+        /// index is a row handle, no row has a parent group row or children; group expanding does nothing.</summary>
         public string GroupFormat { get; set; } = "{0}: [#image]{1} {2}";
         public List<GridColumn> GroupedColumns { get { return Columns.Where(c => c.GroupIndex >= 0).OrderBy(c => c.GroupIndex).ToList(); } }
         /// <summary>The designer writes the count before the grouped columns; the count itself comes from the columns.</summary>
@@ -188,18 +206,17 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Conditional formats are not drawn by the stand-in: the lists keep what is added.</summary>
         public List<object> FormatConditions { get; } = new List<object>();
         public List<object> FormatRules { get; } = new List<object>();
-        /// <summary>Detail rows are not shown: expanding a master row raises MasterRowExpanded, collapsing does nothing.</summary>
-        public void SetMasterRowExpanded(int rowHandle, bool expanded) { if (expanded) ExpandMasterRow(rowHandle); }
+        /// <summary>Expanding a master row opens its first relation's detail view; collapsing closes it.</summary>
+        public void SetMasterRowExpanded(int rowHandle, bool expanded) { if (expanded) ExpandMasterRow(rowHandle); else if (details.Remove(rowHandle)) LayoutChanged(); }
         /// <summary>Groups are always shown expanded by the stand-in.</summary>
         public void SetRowExpanded(int rowHandle, bool expanded) { }
         public void ExpandGroupRow(int rowHandle) { }
         public void ClearFindFilter() { ApplyFindFilter(""); }
         public void UpdateSummary() { LayoutChanged(); }
-        /// <summary>Whether detail views opened from this view take its settings (kept; the stand-in opens no detail views).</summary>
+        /// <summary>Whether detail views opened from this view take its settings (kept; the stand-in's detail views are plain).</summary>
         public bool SynchronizeClones { get; set; } = true;
-        readonly HashSet<int> expandedMasterRows = new HashSet<int>();
-        /// <summary>Keeps whether a master row is expanded; the stand-in draws no detail views under it.</summary>
-        public bool GetMasterRowExpanded(int rowHandle) { return expandedMasterRows.Contains(rowHandle); }
+        /// <summary>Whether a master row shows a detail view.</summary>
+        public bool GetMasterRowExpanded(int rowHandle) { return ExpandedDetail(rowHandle) != null; }
         /// <summary>The column chooser: a window listing the columns; checking one shows it, unchecking hides it.</summary>
         public void ShowCustomization()
         {
