@@ -118,16 +118,47 @@ Public Class CimIzJobsTests
                    LogistikJobsTests.Click(f, "bbiCIMAbgleichLfs")
                    Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).Single()
                    ' The line picked for the note in the selection list, then reconciled.
-                   Dim pick As New Timer With {.Interval = 300}
-                   AddHandler pick.Tick, Sub()
-                                             Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
-                                             If h Is Nothing OrElse Not h.Visible Then Exit Sub
-                                             pick.Stop()
-                                             h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
-                                             h.DialogResult = DialogResult.OK
-                                         End Sub
-                   pick.Start()
-                   LogistikJobsTests.Click(a, "bbiAswahlData")
+                   PickFirstLine(a)
+                   LogistikJobsTests.Click(a, "bbiAbgleich")
+                   a.Close()
+               End Sub)
+        Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM LIEFERSCHEIN_DETAIL").Rows(0)(0).ToString)
+    End Sub
+
+    ''' <summary>Auswahl LFS of the reconciliation with delivery notes: the first line of the selection list picked for the focused note.</summary>
+    Private Shared Sub PickFirstLine(ByVal a As Global.ObneZo.F_CIM_AbgleichLfs)
+        Dim pick As New Timer With {.Interval = 300}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
+                                  If h Is Nothing OrElse Not h.Visible Then Exit Sub
+                                  pick.Stop()
+                                  h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
+                                  h.DialogResult = DialogResult.OK
+                              End Sub
+        pick.Start()
+        LogistikJobsTests.Click(a, "bbiAswahlData")
+    End Sub
+
+    <Fact>
+    Public Sub Cim_Reconciled_WithALineTickedInTheNotesDetailRows()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, DATUM_FREIGABE) VALUES (N'CIM-1', 1, GETDATE())")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER) VALUES (N'LS-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE) VALUES (1, 24)")
+        InMain(Sub(f)
+                   ImportJobsTests.FocusNode(f, "CIM")
+                   LogistikJobsTests.Click(f, "bbiCIMAbgleichLfs")
+                   Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).Single()
+                   PickFirstLine(a) ' picked, not ticked yet: the note's detail rows stay closed
+                   Dim gv = CType(LogistikJobsTests.M(a, "gvCIM"), DevExpress.XtraGrid.Views.Grid.GridView)
+                   Assert.Null(gv.GetDetailView(0, 0))
+                   MainWindowTest.ClickRow(gv.GridControl, 0) ' at the row's left: its expand button
+                   Dim d = CType(gv.GetDetailView(0, 0), DevExpress.XtraGrid.Views.Grid.GridView)
+                   Assert.Equal(1, d.RowCount)
+                   ' The line's cell clicked and its tick button (+) pressed.
+                   LogistikJobsTests.ClickCell(d, 0, "ID_CIM_KOPF")
+                   Dim edit = CType(d.Columns.ColumnByFieldName("ID_CIM_KOPF").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+                   edit.RaiseButtonClick(New DevExpress.XtraEditors.ButtonEdit(), edit.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) CStr(b.Tag) = "CHECK"))
+                   Assert.True(CBool(d.GetRowCellValue(0, "AUSWAHL")))
                    LogistikJobsTests.Click(a, "bbiAbgleich")
                    a.Close()
                End Sub)
