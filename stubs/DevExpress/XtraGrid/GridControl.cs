@@ -316,6 +316,8 @@ namespace DevExpress.XtraGrid
         Panel findPanel;
         TextBox findBox;
         int FindPanelHeight { get { return findPanel != null && findPanel.Visible ? findPanel.Height : 0; } }
+        /// <summary>A view whose find panel is always visible shows it from the start.</summary>
+        protected override void OnCreateControl() { base.OnCreateControl(); UpdateFindPanel(); }
         /// <summary>Shows the find panel while the grid view has it open, with the view's find text.</summary>
         internal void UpdateFindPanel()
         {

@@ -43,10 +43,12 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int PreviewIndent { get { return previewIndent; } set { if (previewIndent == value) return; previewIndent = value; LayoutChanged(); } }
         /// <summary>Repaints a cell: the stand-in grid repaints the view.</summary>
         public void InvalidateRowCell(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) { GridControl?.Invalidate(); }
-        public bool IsFindPanelVisible { get; private set; }
+        /// <summary>Whether the find panel is open: shown, or always (OptionsFind.AlwaysVisible).</summary>
+        public bool IsFindPanelVisible { get { return findPanelShown || OptionsFind.AlwaysVisible; } }
+        bool findPanelShown;
         /// <summary>Shows the find panel above the grid's rows; its text filters them (FindFilterText).</summary>
-        public void ShowFindPanel() { IsFindPanelVisible = true; GridControl?.UpdateFindPanel(); }
-        public void HideFindPanel() { IsFindPanelVisible = false; GridControl?.UpdateFindPanel(); }
+        public void ShowFindPanel() { findPanelShown = true; GridControl?.UpdateFindPanel(); }
+        public void HideFindPanel() { findPanelShown = false; GridControl?.UpdateFindPanel(); }
         /// <summary>The find panel's text: the view shows the rows whose visible columns hold each of its words.</summary>
         public string FindFilterText { get { return findFilterText; } set { ApplyFindFilter(value); } }
         public void ApplyFindFilter(string text) { if (findFilterText == (text ?? "")) return; object before = GetFocusedRow(); findFilterText = text ?? ""; OnFindTextChanged(before); if (IsFindPanelVisible) GridControl?.UpdateFindPanel(); }
