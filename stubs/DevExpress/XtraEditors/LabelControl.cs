@@ -13,7 +13,31 @@ namespace DevExpress.XtraEditors
         public object StyleController { get; set; }
         public string ToolTip { get; set; }
         public DevExpress.Utils.SuperToolTip SuperTip { get; set; }
-        public bool AllowHtmlString { get; set; }
+        /// <summary>The text's markup is drawn, not shown: &lt;b&gt;, &lt;i&gt;, &lt;u&gt; set the font's style, &lt;br&gt; breaks
+        /// the line; other tags (size, color, href, ...) are left out and their text drawn plain.</summary>
+        public bool AllowHtmlString { get { return allowHtmlString; } set { allowHtmlString = value; Invalidate(); } }
+        bool allowHtmlString;
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            if (!AllowHtmlString) { base.OnPaint(e); return; }
+            const TextFormatFlags flags = TextFormatFlags.NoPadding | TextFormatFlags.NoPrefix;
+            int x = Padding.Left, y = Padding.Top;
+            var style = Font.Style;
+            foreach (System.Text.RegularExpressions.Match m in System.Text.RegularExpressions.Regex.Matches(Text ?? "", @"<(/?)(\w+)[^>]*>|\r?\n|[^<\r\n]+|<"))
+            {
+                string tag = m.Groups[2].Value.ToLowerInvariant();
+                var s = tag == "b" ? System.Drawing.FontStyle.Bold : tag == "i" ? System.Drawing.FontStyle.Italic : tag == "u" ? System.Drawing.FontStyle.Underline : System.Drawing.FontStyle.Regular;
+                if (s != System.Drawing.FontStyle.Regular) style = m.Groups[1].Length > 0 ? style & ~s : style | s;
+                else if (tag == "br" || m.Value.EndsWith("\n")) { x = Padding.Left; y += Font.Height; }
+                else if (tag == "")
+                    using (var font = new System.Drawing.Font(Font, style))
+                    {
+                        string run = System.Net.WebUtility.HtmlDecode(m.Value);
+                        TextRenderer.DrawText(e.Graphics, run, font, new System.Drawing.Point(x, y), Enabled ? ForeColor : System.Drawing.SystemColors.GrayText, flags);
+                        x += TextRenderer.MeasureText(e.Graphics, run, font, System.Drawing.Size.Empty, flags).Width;
+                    }
+            }
+        }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public bool LineVisible { get; set; }
         /// <summary>No border draws none; every other style a single line.</summary>
