@@ -88,17 +88,7 @@ Public Class CimIzJobsTests
                    LogistikJobsTests.Click(f, "bbiCIMAbgleich")
                    Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_Abgleich).Single()
                    ' The felling picked for the note in the selection list, then reconciled.
-                   Dim pick As New Timer With {.Interval = 300}
-                   AddHandler pick.Tick, Sub()
-                                             Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
-                                             If h Is Nothing OrElse Not h.Visible Then Exit Sub
-                                             pick.Stop()
-                                             Dim g = h.Controls.OfType(Of DataGridView).Single
-                                             g.Rows(0).Selected = True
-                                             h.DialogResult = DialogResult.OK
-                                         End Sub
-                   pick.Start()
-                   LogistikJobsTests.Click(a, "bbiAswahlData")
+                   PickFirstLine(a)
                    LogistikJobsTests.Click(a, "bbiAbgleich")
                    a.Close()
                    Assert.Equal("", Messages()) ' (read before the main window's closing asks its question)
@@ -108,25 +98,31 @@ Public Class CimIzJobsTests
 
     <Fact>
     Public Sub Cim_Reconciled_WithDeliveryNoteLines()
-        ' A released note and a delivery note's line not reconciled yet.
+        LanviVo.C_Optionen.SetNumber("CIM_AUTO_ABGLEICH", 1) ' a picked line is ticked for reconciliation at once
+        InLineReconciliation(Sub(a)
+                             End Sub)
+    End Sub
+
+    ''' <summary>A released note and a delivery note's line not reconciled yet, in the reconciliation with delivery notes as
+    ''' the CIM node opens it: the line picked for the note in the selection list, pSteps, then reconciled.</summary>
+    Private Sub InLineReconciliation(ByVal pSteps As Action(Of Global.ObneZo.F_CIM_AbgleichLfs))
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, DATUM_FREIGABE) VALUES (N'CIM-1', 1, GETDATE())")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER) VALUES (N'LS-1')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE) VALUES (1, 24)")
-        LanviVo.C_Optionen.SetNumber("CIM_AUTO_ABGLEICH", 1) ' a picked line is ticked for reconciliation at once
         InMain(Sub(f)
                    ImportJobsTests.FocusNode(f, "CIM")
                    LogistikJobsTests.Click(f, "bbiCIMAbgleichLfs")
                    Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).Single()
-                   ' The line picked for the note in the selection list, then reconciled.
                    PickFirstLine(a)
+                   pSteps(a)
                    LogistikJobsTests.Click(a, "bbiAbgleich")
                    a.Close()
                End Sub)
         Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM LIEFERSCHEIN_DETAIL").Rows(0)(0).ToString)
     End Sub
 
-    ''' <summary>Auswahl LFS of the reconciliation with delivery notes: the first line of the selection list picked for the focused note.</summary>
-    Private Shared Sub PickFirstLine(ByVal a As Global.ObneZo.F_CIM_AbgleichLfs)
+    ''' <summary>A timer (started by the caller) that picks the first row of the selection list once it is shown.</summary>
+    Friend Shared Function FirstRowPicker() As Timer
         Dim pick As New Timer With {.Interval = 300}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
@@ -135,34 +131,30 @@ Public Class CimIzJobsTests
                                   h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
                                   h.DialogResult = DialogResult.OK
                               End Sub
-        pick.Start()
+        Return pick
+    End Function
+
+    ''' <summary>Auswahl of a reconciliation window: the first entry of the selection list picked for the focused note.</summary>
+    Private Shared Sub PickFirstLine(ByVal a As Form)
+        FirstRowPicker().Start()
         LogistikJobsTests.Click(a, "bbiAswahlData")
     End Sub
 
     <Fact>
     Public Sub Cim_Reconciled_WithALineTickedInTheNotesDetailRows()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, DATUM_FREIGABE) VALUES (N'CIM-1', 1, GETDATE())")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER) VALUES (N'LS-1')")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE) VALUES (1, 24)")
-        InMain(Sub(f)
-                   ImportJobsTests.FocusNode(f, "CIM")
-                   LogistikJobsTests.Click(f, "bbiCIMAbgleichLfs")
-                   Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).Single()
-                   PickFirstLine(a) ' picked, not ticked yet: the note's detail rows stay closed
-                   Dim gv = CType(LogistikJobsTests.M(a, "gvCIM"), DevExpress.XtraGrid.Views.Grid.GridView)
-                   Assert.Null(gv.GetDetailView(0, 0))
-                   MainWindowTest.ClickRow(gv.GridControl, 0) ' at the row's left: its expand button
-                   Dim d = CType(gv.GetDetailView(0, 0), DevExpress.XtraGrid.Views.Grid.GridView)
-                   Assert.Equal(1, d.RowCount)
-                   ' The line's cell clicked and its tick button (+) pressed.
-                   LogistikJobsTests.ClickCell(d, 0, "ID_CIM_KOPF")
-                   Dim edit = CType(d.Columns.ColumnByFieldName("ID_CIM_KOPF").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
-                   edit.RaiseButtonClick(New DevExpress.XtraEditors.ButtonEdit(), edit.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) CStr(b.Tag) = "CHECK"))
-                   Assert.True(CBool(d.GetRowCellValue(0, "AUSWAHL")))
-                   LogistikJobsTests.Click(a, "bbiAbgleich")
-                   a.Close()
-               End Sub)
-        Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_CIM_KOPF FROM LIEFERSCHEIN_DETAIL").Rows(0)(0).ToString)
+        InLineReconciliation(Sub(a)
+                                 ' Picked, not ticked yet: the note's detail rows stay closed till its expand button (the row's left) is clicked.
+                                 Dim gv = CType(LogistikJobsTests.M(a, "gvCIM"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                 Assert.Null(gv.GetDetailView(0, 0))
+                                 MainWindowTest.ClickRow(gv.GridControl, 0)
+                                 Dim d = CType(gv.GetDetailView(0, 0), DevExpress.XtraGrid.Views.Grid.GridView)
+                                 Assert.Equal(1, d.RowCount)
+                                 ' The line's cell clicked and its tick button (+) pressed.
+                                 LogistikJobsTests.ClickCell(d, 0, "ID_CIM_KOPF")
+                                 Dim edit = CType(d.Columns.ColumnByFieldName("ID_CIM_KOPF").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+                                 edit.RaiseButtonClick(New DevExpress.XtraEditors.ButtonEdit(), edit.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) CStr(b.Tag) = "CHECK"))
+                                 Assert.True(CBool(d.GetRowCellValue(0, "AUSWAHL")))
+                             End Sub)
     End Sub
 
     <Fact>

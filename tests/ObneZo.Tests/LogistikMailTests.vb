@@ -147,14 +147,7 @@ Public Class LogistikMailTests
         InMain(Sub(f)
                    Dim c = OpenNote(f)
                    ' The note's reconciliation window is modal: the line picked there (its selection list, modal too), then reconciled.
-                   Dim pick As New Timer With {.Interval = 300}
-                   AddHandler pick.Tick, Sub()
-                                             Dim h = Application.OpenForms.OfType(Of CalneRio.F_GridHelp).FirstOrDefault
-                                             If h Is Nothing OrElse Not h.Visible Then Exit Sub
-                                             pick.Stop()
-                                             h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
-                                             h.DialogResult = DialogResult.OK
-                                         End Sub
+                   Dim pick = CimIzJobsTests.FirstRowPicker()
                    Dim run As New Timer With {.Interval = 300}
                    AddHandler run.Tick, Sub()
                                             Dim a = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM_AbgleichLfs).FirstOrDefault
