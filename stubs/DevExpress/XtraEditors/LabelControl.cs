@@ -34,7 +34,8 @@ namespace DevExpress.XtraEditors
                     {
                         string run = System.Net.WebUtility.HtmlDecode(m.Value);
                         TextRenderer.DrawText(e.Graphics, run, font, new System.Drawing.Point(x, y), Enabled ? ForeColor : System.Drawing.SystemColors.GrayText, flags);
-                        x += TextRenderer.MeasureText(e.Graphics, run, font, System.Drawing.Size.Empty, flags).Width;
+                        // Measured with a mark behind it, so that spaces at the run's end count.
+                        x += TextRenderer.MeasureText(e.Graphics, run + ".", font, System.Drawing.Size.Empty, flags).Width - TextRenderer.MeasureText(e.Graphics, ".", font, System.Drawing.Size.Empty, flags).Width;
                     }
             }
         }
