@@ -13,8 +13,9 @@ namespace DevExpress.XtraGrid
 {
     /// <summary>
     /// Draws the rows of its DataSource in the visible columns of its main view (a header line, then
-    /// one line a row) and keeps the view's focused row: a click or the arrow keys move it. It has no
-    /// child controls, but a text box while a cell is edited.
+    /// one line a row, an expanded master row's detail rows under it) and keeps the view's focused row: a
+    /// click or the arrow keys move it. It has no child controls, but a text box while a cell is edited
+    /// and the find panel while it is open.
     /// </summary>
     public class GridControl : DevExpress.XtraEditors.Container.EditorContainer, ISupportInitialize
     {
