@@ -254,6 +254,50 @@ Public Class AiTaskTests
         Assert.Equal(0, Global.ObneZo.C_AufgabeNG.GetOpenCount())
     End Sub
 
+    ''' <summary>The task list's list page, shown after the logo.</summary>
+    Private Shared Function TaskListPage(f As Form) As Global.ObneZo.ucAufgabeListView
+        Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(15)
+        Do While list Is Nothing AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+            list = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeListView)().FirstOrDefault()
+        Loop
+        Return list
+    End Function
+
+    <Fact>
+    Public Sub TaskList_Erledigt_FinishesTheTaskOfTheRowClicked()
+        ' Without the messenger the task item opens the task list; the row the user clicks is the one Erledigt finishes.
+        For Each t In {"Polter 7 rücken", "Polter 8 rücken"}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFGABE (ID_USERS, ID_USERS_AUFGABE, TITEL) VALUES (1, 1, N'" & t & "')")
+        Next
+        OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
+            Sub(m)
+                Dim list = TaskListPage(Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single())
+                Dim gv = CType(LogistikJobsTests.M(list, "gvItems"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim row = Enumerable.Range(0, gv.RowCount).Single(Function(i) CType(gv.GetRow(i), CalneRio.AufgabeItem).Title = "Polter 8 rücken")
+                MainWindowTest.ClickRow(gv.GridControl, row)
+                Click(CType(LogistikJobsTests.M(list, "btnComplete"), Control))
+            End Sub)
+        Dim done = DorlaVex.C_Data.Table("SELECT TITEL FROM AUFGABE WHERE DATUM_FINISH IS NOT NULL").Rows
+        Assert.Equal({"Polter 8 rücken"}, done.Cast(Of System.Data.DataRow)().Select(Function(r) r(0).ToString()).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub TaskList_Bearbeiten_DoneSwitchOnAndSaved_FinishesTheTask()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFGABE (ID_USERS, ID_USERS_AUFGABE, TITEL) VALUES (1, 1, N'Polter 7 rücken')")
+        OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
+            Sub(m)
+                Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
+                Click(CType(LogistikJobsTests.M(TaskListPage(f), "btnEdit"), Control))
+                Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
+                Click(CType(LogistikJobsTests.M(item, "tglCompleted"), Control))
+                Click(CType(LogistikJobsTests.M(item, "btnSave"), Control))
+                Click(CType(LogistikJobsTests.M(item, "btnBack"), Control))
+            End Sub)
+        Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_FINISH FROM AUFGABE").Rows(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub TaskList_Neu_ATitleTypedAndSaved_IsListed()
         ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens the editor
@@ -262,12 +306,7 @@ Public Class AiTaskTests
         OnForm(Of Global.ObneZo.F_AufgabeView)(AddressOf Global.ObneZo.C_Aufgabe.ShowAufgabeForm,
             Sub(m)
                 Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_AufgabeView)().Single()
-                Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(15)
-                Do While list Is Nothing AndAlso Now < until ' the list follows the logo shown first
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(50)
-                    list = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeListView)().FirstOrDefault()
-                Loop
+                Dim list = TaskListPage(f)
                 Click(CType(LogistikJobsTests.M(list, "btnNew"), Control))
                 Dim item = AllControls(f).OfType(Of Global.ObneZo.ucAufgabeItemView)().Single()
                 title = CType(LogistikJobsTests.M(item, "titleLabel"), Control).Text & "|" & CType(LogistikJobsTests.M(item, "teTitle"), Control).Text

@@ -114,6 +114,19 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub AUFTRAGE_Loschen_DeletesTheOrderWithItsJournalAndAssignments()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')",
+            "INSERT INTO AUFTRAG_JOURNAL (ID_AUFTRAG_KOPF) VALUES (1)",
+            "INSERT INTO AUFTRAG_JOURNAL_DOKUMENTE (ID_AUFTRAG_JOURNAL) VALUES (1)",
+            "INSERT INTO AUFTRAG_ADR_ARB (ID_AUFTRAG_KOPF, ID_ADR) VALUES (1, 1)")
+        ' The node's Löschen, confirmed: an order without timber entries goes with what hangs on it.
+        Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "AUFTRAGE", "1"), Messages())
+        For Each t In {"AUFTRAG_KOPF", "AUFTRAG_JOURNAL", "AUFTRAG_JOURNAL_DOKUMENTE", "AUFTRAG_ADR_ARB"}
+            Assert.Equal(0, DorlaVex.C_Data.Table("SELECT * FROM " & t).Rows.Count)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub F_Auftrag_NumberOfAnotherOrder_IsRefused()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'alt')")
         InNewOrder(1, Sub(f)

@@ -44,7 +44,7 @@ namespace DevExpress.Utils.MVVM
                 finally { busy = false; }
             });
             if (targetProperty == null) return;
-            MVVMContext.HookEvent(target, targetProperty.Name + "Changed", args =>
+            Action<object[]> changed = args =>
             {
                 if (busy || ViewModel == null) return;
                 busy = true;
@@ -56,7 +56,9 @@ namespace DevExpress.Utils.MVVM
                     last = sv; pushed = true;
                 }
                 finally { busy = false; }
-            });
+            };
+            // A toggle switch tells a change of IsOn by its Toggled event.
+            if (!MVVMContext.HookEvent(target, targetProperty.Name + "Changed", changed)) MVVMContext.HookEvent(target, "Toggled", changed);
         }
 
         /// <summary>Binds through a converter: Convert on the way to the control, ConvertBack on the way back.</summary>
