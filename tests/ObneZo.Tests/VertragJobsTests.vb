@@ -145,6 +145,23 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub HOLZVERTRAGE_Kopieren_CopiesTheContractWithItsLines_UnderTheNextNumber()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_VERTRAGNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'V-XXX', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS, DATUM) VALUES (N'V-001', 1, '2026-03-01')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, BEZEICHNUNG, MENGE) VALUES (1, N'Fichte Abschnitte', 120)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_PREIS (ID_VERTRAG, BEZEICHNUNG, PREIS) VALUES (1, N'Fichte B', 85)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_ABSCHLAG (ID_VERTRAG_KOPF, BEZEICHNUNG, WERT) VALUES (1, N'Rabatt', 2)")
+        ' As the main window's Kopieren on the contract's row (one category to copy into: no choice asked).
+        Dim idNew As Integer
+        Assert.True(Global.ObneZo.c_vertrag.Copy(Nothing, 1, idNew), Messages())
+        Assert.Equal("V-002", DorlaVex.C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & idNew).Rows(0)(0).ToString)
+        Assert.Equal(120D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM VERTRAG_MENGEN WHERE ID_VERTRAG = " & idNew).Rows(0)(0)))
+        Assert.Equal(85D, CDec(DorlaVex.C_Data.Table("SELECT PREIS FROM VERTRAG_PREIS WHERE ID_VERTRAG = " & idNew).Rows(0)(0)))
+        Assert.Equal(2D, CDec(DorlaVex.C_Data.Table("SELECT WERT FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & idNew).Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub WPV_KOPIE_CopiesTheForestCareContractIntoTheChosenYear_WithItsRecurringPlansAndThatYears()
         For Each y In {2026, 2027}
             DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_FWJ (KURZ, NUMMER, DATE_FROM, DATE_TO, LDNR) VALUES (N'" & y & "', N'" & y & "', '" & y & "-01-01', '" & y & "-12-31', " & y & ")")
