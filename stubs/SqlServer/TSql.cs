@@ -264,6 +264,8 @@ namespace Microsoft.Data.SqlClient
         {
             string body = s.Trim().TrimEnd(';');
             if (body.Contains(";")) return s;
+            // A FROM only inside the set values' subqueries leaves the statement a plain UPDATE.
+            if (!Regex.Matches(body, @"\bFROM\b", I).Cast<Match>().Any(f => Depth(body, f.Index) == 0)) return s;
             // UPDATE t SET ... FROM t [WHERE w]: the FROM names the target alone.
             var self = Regex.Match(body, @"^(UPDATE\s+(\w+)\s+SET\s+.*?)\s+FROM\s+(\w+)(\s+WHERE\s+.*)?$", I | RegexOptions.Singleline);
             if (self.Success && self.Groups[2].Value.Equals(self.Groups[3].Value, StringComparison.OrdinalIgnoreCase) && Depth(self.Groups[1].Value, self.Groups[1].Length) == 0)
