@@ -162,6 +162,19 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub WALDPFLEGEVERTRAGE_Loschen_DeletesTheContractWithItsPlansAndProofs()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER) VALUES (N'W-1')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_PLAN (ID_WPV_KOPF, MENGE_PLAN) VALUES (1, 3)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_PLAN_SORTIMENT (ID_WPV_PLAN, MENGE) VALUES (1, 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_NACHWEIS (ID_WPV_KOPF, MENGE) VALUES (1, 1)")
+        ' The node's Löschen, confirmed.
+        Assert.True(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "WALDPFLEGEVERTRAGE", "1"), Messages())
+        For Each t In {"WPV_KOPF", "WPV_PLAN", "WPV_PLAN_SORTIMENT", "WPV_NACHWEIS"}
+            Assert.Equal(0, DorlaVex.C_Data.Table("SELECT * FROM " & t).Rows.Count)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub WPV_KOPIE_CopiesTheForestCareContractIntoTheChosenYear_WithItsRecurringPlansAndThatYears()
         For Each y In {2026, 2027}
             DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_FWJ (KURZ, NUMMER, DATE_FROM, DATE_TO, LDNR) VALUES (N'" & y & "', N'" & y & "', '" & y & "-01-01', '" & y & "-12-31', " & y & ")")

@@ -1,0 +1,3 @@
+-- wfp_WPV_NACHWEIS_T_GEMARKUNG_DEL @ID_GEM, @ID_NACHWEIS, @ID_USERS: takes the district @ID_GEM off the proof of work
+-- @ID_NACHWEIS (017 F_Waldpflegevertrag's districts of a proof).
+DELETE FROM WPV_NACHWEIS_T_GEMARKUNG WHERE ID_WPV_NACHWEIS = @ID_NACHWEIS AND ID_T_GEMARKUNG = @ID_GEM;

@@ -1,0 +1,4 @@
+-- wfp_WPV_PLAN_MATERIAL_INS @ID_PLAN, @ID_USERS, @ID_WARENKAT, @MENGE: a new material line of a planned measure (017
+-- F_WPV_Material's save, which then writes its other fields); returns its ID.
+INSERT INTO WPV_PLAN_MATERIAL (ID_WPV_PLAN, ID_WARENKATALOG, MENGE, ID_USERS_ANDERUNG, DATUM_ANDERUNG) VALUES (@ID_PLAN, @ID_WARENKAT, @MENGE, @ID_USERS, GETDATE());
+SELECT SCOPE_IDENTITY() AS ID;
