@@ -1,0 +1,4 @@
+-- midetor_AUFTRAG_JOURNAL_DEL @pID_AUFTRAG_JOURNAL: deletes a journal entry of a work order with its documents (F_Auftrag's
+-- journal page, Löschen).
+DELETE FROM AUFTRAG_JOURNAL_DOKUMENTE WHERE ID_AUFTRAG_JOURNAL = @pID_AUFTRAG_JOURNAL;
+DELETE FROM AUFTRAG_JOURNAL WHERE ID = @pID_AUFTRAG_JOURNAL;
