@@ -127,6 +127,21 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Auftrag_JournalEntry_New_Saved()
+        InNewOrder(0, Sub(f)
+                          M(f, "uctAuftragsname").Value = "Pflege"
+                          Click(f, "bbiSpeichern")
+                          M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpJournale")
+                          Click(f, "bbiNeu")
+                          M(f, "uctBetreff").Value = "Begang mit Eigentümer"
+                          Click(f, "bbiSpeichern")
+                      End Sub)
+        Dim j = DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF, BETREFF FROM AUFTRAG_JOURNAL")
+        Assert.True(1 = j.Rows.Count, Messages())
+        Assert.Equal("1|Begang mit Eigentümer", String.Join("|", j.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub F_Auftrag_NumberOfAnotherOrder_IsRefused()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'alt')")
         InNewOrder(1, Sub(f)
