@@ -8,9 +8,9 @@ ALTER TABLE MODELS ADD ID_USERS_ANDERUNG INT NULL
 GO
 ALTER TABLE MODELS ADD DATUM_ANDERUNG DATETIME NULL
 GO
--- The global settings (F_Einstellungen) read the option rows' name as PROPERTY_NAME, the procedures as PROPERTY: one
--- column, PROPERTY_NAME computed from it.
-ALTER TABLE OPTIONEN ADD PROPERTY_NAME AS (PROPERTY)
+-- The global settings (F_Einstellungen) and the AI key (C_AI.ApiKeySave) read and write the option rows' name as
+-- PROPERTY_NAME, the procedures as PROPERTY: one name kept in step with the other (18_ai_models.sql).
+ALTER TABLE OPTIONEN ADD PROPERTY_NAME NVARCHAR(40) NULL
 GO
 -- The map settings' choices of the global settings (F_Einstellungen): coordinate systems by their number, and the
 -- formats a WGS84 position is shown in.

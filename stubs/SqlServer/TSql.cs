@@ -232,7 +232,8 @@ namespace Microsoft.Data.SqlClient
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
             s = Top(s);
-            s = string.Join(";", Statements(s, null, new int[1]));
+            // A trigger (db/, in SQLite's form) keeps its body's statements together.
+            if (!Regex.IsMatch(s, @"^\s*CREATE\s+TRIGGER\b", I)) s = string.Join(";", Statements(s, null, new int[1]));
             s = OutputInserted(s);
             // String concatenation with a literal on either side of +.
             s = Regex.Replace(s, "(\u0001\\d+\u0002)\\s*\\+", "$1 ||");

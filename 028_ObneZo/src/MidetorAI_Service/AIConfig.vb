@@ -6,7 +6,8 @@ Namespace MidetorAI_Service
     ''' <summary>
     ''' Written from its callers (C_AI, the AI services and forms; no part holds it): the AI
     ''' settings, read from the OPTIONEN table. No service address is built in: the Azure endpoint
-    ''' is the setting AI_AZURE_ENDPOINT, the OpenAI and Gallebex address AI_ENDPOINT, and with no key set the provider is not usable.
+    ''' is the setting AI_AZURE_ENDPOINT, the OpenAI and Gallebex address AI_ENDPOINT. Keys are checked by their
+    ''' callers or by a connection test; the Gallebex key and model are entered in the assistant's knowledge form.
     ''' </summary>
     Public Class AIConfig
 
@@ -89,22 +90,18 @@ Namespace MidetorAI_Service
         End Function
 
         ''' <summary>
-        ''' (valid, errorMessage): the selected provider has what it needs to be called.
+        ''' (valid, errorMessage): the selected provider has its address and, where no form sets it, its model.
         ''' </summary>
         Public Function Validate() As (valid As Boolean, errorMessage As String)
             Select Case SelectedProvider
                 Case AIProviderType.AzureOpenAI
                     If AzureOpenAIEndpoint = "" Then Return (False, "AI_AZURE_ENDPOINT fehlt")
-                    If AzureOpenAIKey = "" Then Return (False, "AI_AZURE_KEY fehlt")
                     If AzureDeploymentName = "" Then Return (False, "AI_AZURE_DEPLOYMENT fehlt")
                 Case AIProviderType.OpenAI
                     If ServiceEndpoint = "" Then Return (False, "AI_ENDPOINT fehlt")
-                    If OpenAIApiKey = "" Then Return (False, "AI_OPENAI_KEY fehlt")
                     If OpenAIModel = "" Then Return (False, "AI_OPENAI_MODEL fehlt")
                 Case AIProviderType.Gallebex
                     If ServiceEndpoint = "" Then Return (False, "AI_ENDPOINT fehlt")
-                    If GallebexApiKey = "" Then Return (False, "AI_CHAT_GALLEBEX_KEY fehlt")
-                    If GallebexModel = "" Then Return (False, "AI_CHAT_GALLEBEX_MODEL fehlt")
                 Case Else
                     Return (False, GetProviderDisplayName() & " wird nicht unterstützt")
             End Select
