@@ -100,6 +100,40 @@ Public Class AdrJobsTests
     End Sub
 
     <Fact>
+    Public Sub SyncOutlookContacts_TwoAddressesMadeByTheProgram_GiveTwoContacts()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, STANDART, UNZULASSIG) VALUES ('D', 'Deutschland', 1, 0)")
+        Dim userBefore As Integer = LanviVo.C_SharedData.ID_User, aclBefore As Integer = LanviVo.C_SharedData.ID_ACL
+        LanviVo.C_SharedData.ID_User = 1
+        LanviVo.C_SharedData.ID_ACL = 1
+        Dim store = Path.Combine(_dir, "outlook")
+        Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", store)
+        Try
+            ' Each address made as the address tab saves a new one.
+            Dim ids As New List(Of Integer)
+            For Each name In {"Fichte", "Tanne"}
+                Using uc As New CalneRio.ucAdr1(New CalneRio.C_AdrFormParameter(0))
+                    uc.Run()
+                    Assert.True(uc.ActionEdit(True))
+                    uc.GetType().GetProperty("uctName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc).Value = name
+                    ids.Add(uc.ActionSave())
+                End Using
+            Next
+            ' As the main window's ribbon item starts it for the selected addresses.
+            Using f As New DevExpress.XtraEditors.XtraForm()
+                Assert.True(CalneRio.C_Adr.SyncOutlookContacts(f, String.Join(",", ids)))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", Nothing)
+            LanviVo.C_SharedData.ID_User = userBefore
+            LanviVo.C_SharedData.ID_ACL = aclBefore
+        End Try
+        Dim cards = Directory.GetFiles(Path.Combine(store, "Contacts"), "*.vcf").Select(Function(p) File.ReadAllText(p)).ToList()
+        Assert.Equal(2, cards.Count)
+        Assert.Single(cards, Function(c) c.Contains("Fichte"))
+        Assert.Single(cards, Function(c) c.Contains("Tanne"))
+    End Sub
+
+    <Fact>
     Public Sub VersandMail_SentInTheBackgroundByOutlook_LandsInSentItems()
         ' The mail module sends by Outlook (no mail setting row: Outlook), as the start loads the settings.
         LanreTo.C_AppSettings.LoadSettings(False)

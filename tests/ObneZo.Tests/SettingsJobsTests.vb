@@ -185,6 +185,31 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub ColumnModel_SavedUnderAName_KeepsTheListsLayout()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1)")
+        Dim stage As String = ""
+        Dim failure = InMain(Sub(f)
+                                 FocusNode(f, "ADR")
+                                 Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiModelle").PerformClick()
+                             End Sub,
+                             Sub(d)
+                                 If TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "" Then
+                                     stage = "name" : Click(d, "bbiSpeichernUnter")
+                                 ElseIf TypeOf d Is CalneRio.F_ModelsDX AndAlso stage = "named" Then
+                                     stage = "saved" : Click(d, "bbiClose")
+                                 ElseIf TypeOf d Is CalneRio.F_InputBox AndAlso stage = "name" Then
+                                     Field(Of Control)(d, "txtEdit").Text = "Kurz"
+                                     stage = "named" : Field(Of Button)(d, "bOK").PerformClick()
+                                 End If
+                             End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("saved", stage)
+        Dim saved = DorlaVex.C_Data.Table("SELECT NAME, MODEL_STREAM FROM MODELS WHERE RELATION = N'VIEW_ADR'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Kurz", saved("NAME").ToString)
+        Assert.NotEmpty(CType(saved("MODEL_STREAM"), Byte()))
+    End Sub
+
+    <Fact>
     Public Sub SelectionModel_UnderANameTaken_IsRefused()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Bonner', N'12|1|Ulm', N'SEL_ADR', 1, 0)")
         Dim stage As String = "", shown As String = ""
