@@ -114,8 +114,13 @@ Public Class AdrJobsTests
                 Using uc As New CalneRio.ucAdr1(New CalneRio.C_AdrFormParameter(0))
                     uc.Run()
                     Assert.True(uc.ActionEdit(True))
-                    uc.GetType().GetProperty("uctName", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc).Value = name
+                    Dim field = Function(n As String) uc.GetType().GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc)
+                    field("ucnNummer").Value = CStr(4711 + ids.Count)
+                    field("uctName").Value = name
+                    field("uctVorName").Value = "Anna"
+                    field("uctKurzbezeichnung").Value = name.Substring(0, 2).ToUpper
                     ids.Add(uc.ActionSave())
+                    Assert.True(ids.Last > 0, Messages())
                 End Using
             Next
             ' As the main window's ribbon item starts it for the selected addresses.
