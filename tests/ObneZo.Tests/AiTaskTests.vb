@@ -44,6 +44,42 @@ Public Class AiTaskTests
         Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
     End Function
 
+    ''' <summary>Opens the assistant as F_Main_Ribb's item opens it (after pBefore, run in the same window loop), asks
+    ''' pQuestion as the user types it and returns the messages shown once the answer is in.</summary>
+    Private Shared Function Ask(pQuestion As String, Optional pBefore As Action = Nothing) As List(Of ChatUIMessage)
+        Dim shown As List(Of ChatUIMessage) = Nothing
+        Dim failure As Exception = Nothing
+        Using host As New Form() With {.ShowInTaskbar = False}
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        pBefore?.Invoke()
+                        Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
+                        Dim chat = DirectCast(Member(f, "ucAIAssistantChat1"), Global.ObneZo.ucAIAssistantChat)
+                        AddHandler chat.PromptProcessing, Sub(s, e)
+                                                              If e.Action <> "END" Then Return
+                                                              shown = chat.GetDisplayedMessages()
+                                                              f.Close()
+                                                              host.Close()
+                                                          End Sub
+                        Dim edit = DirectCast(Member(chat, "messageEdit"), Control)
+                        edit.Text = pQuestion
+                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(edit, {New KeyEventArgs(Keys.Enter)})
+                    Catch ex As Exception
+                        failure = ex
+                        host.Close()
+                    End Try
+                End Sub))
+            Dim timer As New Timer() With {.Interval = 60000}
+            AddHandler timer.Tick, Sub() host.Close()
+            timer.Start()
+            Application.Run(host)
+            timer.Dispose()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Return shown
+    End Function
+
     <Fact>
     Public Sub Assistant_QuestionNamingATool_RunsTheToolOnTheDatabase_AndShowsTheAnswer()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'FA', N'Forst A', N'Freiburg')")
@@ -51,36 +87,7 @@ Public Class AiTaskTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT) VALUES (N'SC', N'Säge C', N'Basel')")
         Using ep As New AIEndpoint.ChatEndpoint()
             UseEndpoint(ep, AIProviderType.OpenAI, "AI_OPENAI_KEY", "AI_OPENAI_MODEL")
-            Dim shown As List(Of ChatUIMessage) = Nothing
-            Dim failure As Exception = Nothing
-            Using host As New Form() With {.ShowInTaskbar = False}
-                AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
-                    Sub()
-                        Try
-                            ' As F_Main_Ribb's assistant item opens it.
-                            Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
-                            Dim chat = DirectCast(Member(f, "ucAIAssistantChat1"), Global.ObneZo.ucAIAssistantChat)
-                            AddHandler chat.PromptProcessing, Sub(s, e)
-                                                                  If e.Action <> "END" Then Return
-                                                                  shown = chat.GetDisplayedMessages()
-                                                                  f.Close()
-                                                                  host.Close()
-                                                              End Sub
-                            Dim edit = DirectCast(Member(chat, "messageEdit"), Control)
-                            edit.Text = "Wie viele Adressen in Freiburg? execute_sql {""sql"":""SELECT COUNT(*) AS ANZAHL FROM ADR WHERE ORT = N'Freiburg'""}"
-                            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(edit, {New KeyEventArgs(Keys.Enter)})
-                        Catch ex As Exception
-                            failure = ex
-                            host.Close()
-                        End Try
-                    End Sub))
-                Dim timer As New Timer() With {.Interval = 60000}
-                AddHandler timer.Tick, Sub() host.Close()
-                timer.Start()
-                Application.Run(host)
-                timer.Dispose()
-            End Using
-            If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+            Dim shown = Ask("Wie viele Adressen in Freiburg? execute_sql {""sql"":""SELECT COUNT(*) AS ANZAHL FROM ADR WHERE ORT = N'Freiburg'""}")
             Assert.NotNull(shown)
             ' The question went out, the tool's call came back and ran, and its result went out for the answer.
             Assert.Equal(2, ep.Requests)
@@ -92,6 +99,54 @@ Public Class AiTaskTests
             Assert.Equal({"user", "assistant"}, saved.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("ROLLE").ToString).ToArray())
             Assert.Equal(1, CInt(saved.Rows(0)("ID_USERS")))
             Assert.Equal(1, CInt(saved.Rows(0)("ANZ_FRAGEN")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AssistantKey_EnteredInItsKnowledgeForm_IsStored_AndTheAssistantThenAnswers()
+        Using ep As New AIEndpoint.ChatEndpoint()
+            ' The provider and its address have no form (README: the command that sets them); no key, no model.
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, TEXT_VALUE) VALUES (N'AI_PROVIDER', N'1'), (N'AI_ENDPOINT', @P)", {DorlaVex.C_Data.ParBindNVarCh("P", 200, ep.Url)})
+            AIConfig.ReloadConfiguration()
+            Dim masked As String = "", failure As Exception = Nothing
+            ' The knowledge form (modal): its properties tab edited, the key and model typed in, saved.
+            Dim user As New Timer() With {.Interval = 200}
+            AddHandler user.Tick, Sub()
+                                      Dim k = Application.OpenForms.OfType(Of Global.ObneZo.F_A_AI_Knowledge)().FirstOrDefault(Function(o) o.Visible)
+                                      If k Is Nothing Then Return
+                                      user.Stop()
+                                      Try
+                                          Dim xtc = DirectCast(Member(k, "xtcMain"), DevExpress.XtraTab.XtraTabControl)
+                                          xtc.SelectedTabPage = DirectCast(Member(k, "xtpEigenschaften"), DevExpress.XtraTab.XtraTabPage)
+                                          DirectCast(Member(k, "bbiBearbeiten"), DevExpress.XtraBars.BarItem).PerformClick()
+                                          DirectCast(Member(k, "uctApiKey"), ObraBex.ucText).Value = "local-key"
+                                          DirectCast(Member(k, "uctModell"), ObraBex.ucText).Value = "local-model"
+                                          DirectCast(Member(k, "bbiSpeichern"), DevExpress.XtraBars.BarItem).PerformClick()
+                                          masked = DirectCast(Member(k, "uctApiKey"), ObraBex.ucText).Value
+                                      Catch ex As Exception
+                                          failure = ex
+                                      End Try
+                                      k.Close()
+                                  End Sub
+            ' Opened without a key, the assistant's admin item opens the form; opened again, it asks with the stored key.
+            Dim shown = Ask("Wie heißt der Wald?", Sub()
+                                                       Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
+                                                       Assert.NotNull(f)
+                                                       user.Start()
+                                                       DirectCast(Member(f, "bbiKnowledgeAdmin"), DevExpress.XtraBars.BarItem).PerformClick()
+                                                       f.Close()
+                                                   End Sub)
+            user.Dispose()
+            If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+            ' The key is kept encrypted, shown masked, and read back under both names of the option.
+            Assert.Equal(New String("•"c, 12) & "-key", masked)
+            Dim stored = DorlaVex.C_Data.Table("SELECT TEXT_VALUE FROM OPTIONEN WHERE PROPERTY = N'AI_CHAT_GALLEBEX_KEY' AND PROPERTY_NAME = N'AI_CHAT_GALLEBEX_KEY'").Rows(0)(0).ToString
+            Assert.NotEqual("local-key", stored)
+            Assert.Equal("local-key", AIConfig.Instance.GallebexApiKey)
+            Assert.Equal("local-model", AIConfig.Instance.GallebexModel)
+            Assert.NotNull(shown)
+            Assert.Equal(1, ep.Requests)
+            Assert.Contains("Wald", shown.Last(Function(m) m.IsIncoming AndAlso Not m.IsSystem).Text)
         End Using
     End Sub
 
