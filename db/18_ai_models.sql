@@ -36,7 +36,7 @@ GO
 ALTER TABLE MODELS ADD DATUM DATETIME NULL
 GO
 -- Who made a row and when, as the info form (017 F_DetailInfo) of the address tabs, districts, forest sites, receipts,
--- machine book, cost accounting, address categories and attendance shows it, with the address tabs' GUIDs.
+-- machine book, cost accounting, address categories, attendance and forest-care contracts shows it, with their GUIDs.
 ALTER TABLE ADR_ANSPRECH ADD GUID UNIQUEIDENTIFIER NULL
 GO
 ALTER TABLE ADR_BANK ADD GUID UNIQUEIDENTIFIER NULL
@@ -94,6 +94,8 @@ GO
 ALTER TABLE T_QUASATOR ADD DATUM DATETIME NULL
 GO
 ALTER TABLE ZEIT_KOMM_GEHEN ADD DATUM DATETIME NULL
+GO
+ALTER TABLE WPV_KOPF ADD GUID UNIQUEIDENTIFIER NULL
 GO
 -- The history of the address categories (017 C_History, written before a category's change is saved; F_History,
 -- the master form's Historie): who changed what when, and the category's columns as they were.
