@@ -45,6 +45,9 @@ namespace Microsoft.Data.SqlClient
             string sql = CommandType == CommandType.StoredProcedure ? ProcedureText(CommandText) : CommandText;
             // A batch that is only a procedure's name runs that procedure, as on SQL Server.
             if (CommandType == CommandType.Text && Regex.IsMatch(sql, @"^\s*(?!(COMMIT|ROLLBACK|BEGIN|END)\b)[\w.\[\]]+\s*;?\s*$", RegexOptions.IgnoreCase)) sql = ProcedureText(sql.Trim().TrimEnd(';'));
+            // EXEC name @a, @b, ...: that procedure, run with the command's parameters of those names.
+            var exec = Regex.Match(sql, @"^\s*EXEC(?:UTE)?\s+([\w.\[\]]+)\s+@\w+(\s*,\s*@\w+)*\s*;?\s*$", RegexOptions.IgnoreCase);
+            if (CommandType == CommandType.Text && exec.Success) sql = ProcedureText(exec.Groups[1].Value);
             sql = TableFromProcedure(sql);
             sql = TSqlMerge.Rewrite(sql);
             sql = TSqlOrderBy.Rewrite(sql);
