@@ -151,6 +151,57 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
+    Public Sub KnowledgeArticle_SavedInTheKnowledgeForm_IsListed_AndDeleted()
+        LanviVo.C_Optionen.SetText("AI_ENDPOINT", "http://127.0.0.1:9/")
+        AIConfig.ReloadConfiguration()
+        Dim listed As New List(Of String), failure As Exception = Nothing
+        Dim user As New Timer() With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  Dim k = Application.OpenForms.OfType(Of Global.ObneZo.F_A_AI_Knowledge)().FirstOrDefault(Function(o) o.Visible)
+                                  If k Is Nothing Then Return
+                                  user.Stop()
+                                  Dim item = Sub(n As String) DirectCast(Member(k, n), DevExpress.XtraBars.BarItem).PerformClick()
+                                  Dim rows = Function() DirectCast(Member(k, "gvListe"), DevExpress.XtraGrid.Views.Grid.GridView).DataRowCount
+                                  Try
+                                      item("bbiNeu")
+                                      Member(k, "uctTopicKey").Value = "HOLZARTEN"
+                                      Member(k, "uchKategorie").ValueID = "1"
+                                      Member(k, "uchKategorie").Value = "GLOSSAR"
+                                      Member(k, "uctTitel").Value = "Holzarten"
+                                      Member(k, "ucrTextFix").Value = "Fichte, Tanne"
+                                      item("bbiSpeichern")
+                                      listed.Add(rows() & " " & DorlaVex.C_Data.Table("SELECT TOPIC_KEY FROM AI_KNOWLEDGE").Rows(0)(0).ToString)
+                                      item("bbiLoschen") ' asked: Yes
+                                      listed.Add(rows() & " " & DorlaVex.C_Data.Table("SELECT COUNT(*) FROM AI_KNOWLEDGE").Rows(0)(0).ToString)
+                                  Catch ex As Exception
+                                      failure = ex
+                                  End Try
+                                  k.Close()
+                              End Sub
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Using host As New Form() With {.ShowInTaskbar = False}
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        ' The assistant's admin item opens the knowledge form.
+                        Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
+                        user.Start()
+                        DirectCast(Member(f, "bbiKnowledgeAdmin"), DevExpress.XtraBars.BarItem).PerformClick()
+                        f.Close()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    host.Close()
+                End Sub))
+            Application.Run(host)
+        End Using
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        user.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal({"1 HOLZARTEN", "0 0"}, listed.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Selektion_SuggestAndApply_GivesTheTokensThatSelectTheAddresses()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-AI-02', N'Daten an den KI-Anbieter übermitteln?', N'Send data to the AI provider?')")
