@@ -39,15 +39,16 @@ namespace DevExpress.XtraEditors
             foreach (var i in items) list.Items.Add(i.Key);
             list.Height = Math.Min(Math.Max(items.Count, 1), 12) * list.ItemHeight + 4;
             list.SelectedIndex = items.FindIndex(i => Equals(i.Value, EditValue));
-            dropDown = new ListDropDown { Padding = Padding.Empty };
+            var shown = new ListDropDown { Padding = Padding.Empty };
+            dropDown = shown;
             dropDown.Items.Add(new ToolStripControlHost(list) { Padding = Padding.Empty, AutoSize = false, Size = list.Size });
             bool picked = false;
-            Action pick = () => { if (list.SelectedIndex < 0) return; picked = true; EditValue = items[list.SelectedIndex].Value; dropDown.Close(); };
+            Action pick = () => { if (list.SelectedIndex < 0) return; picked = true; EditValue = items[list.SelectedIndex].Value; shown.Close(); };
             list.MouseClick += (s, a) => pick();
             ((ListDropDown)dropDown).Key = k =>
             {
                 if (k == Keys.Enter) pick();
-                else if (k == Keys.Escape) dropDown.Close();
+                else if (k == Keys.Escape) shown.Close();
                 else if (k == Keys.Down || k == Keys.Up) list.SelectedIndex = Math.Max(0, Math.Min(list.Items.Count - 1, list.SelectedIndex + (k == Keys.Down ? 1 : -1)));
                 else return false;
                 return true;

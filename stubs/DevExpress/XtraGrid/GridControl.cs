@@ -89,10 +89,28 @@ namespace DevExpress.XtraGrid
         internal GridColumn ColumnAt(int x)
         {
             if (View == null) return null;
+            x += ScrollX;
             foreach (var c in View.VisibleColumns) { if (x < c.Width) return c; x -= c.Width; }
             return null;
         }
-        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - FindPanelHeight - RowHeight) / RowHeight); } }
+        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - FindPanelHeight - RowHeight - (hScroll != null && hScroll.Visible ? hScroll.Height : 0)) / RowHeight); } }
+        // Columns wider than the grid: a scroll bar at the bottom moves them sideways.
+        HScrollBar hScroll;
+        int ScrollX { get { return hScroll != null && hScroll.Visible ? hScroll.Value : 0; } }
+        void UpdateHScroll(int columnsWidth)
+        {
+            if (columnsWidth <= ClientSize.Width && hScroll == null) return;
+            if (hScroll == null)
+            {
+                hScroll = new HScrollBar { Dock = DockStyle.Bottom };
+                hScroll.ValueChanged += (s, e) => { CloseEditor(); Invalidate(); };
+                Controls.Add(hScroll);
+            }
+            hScroll.Visible = columnsWidth > ClientSize.Width;
+            hScroll.LargeChange = Math.Max(1, ClientSize.Width);
+            hScroll.Maximum = Math.Max(0, columnsWidth - 1);
+            hScroll.Value = Math.Min(hScroll.Value, Math.Max(0, columnsWidth - ClientSize.Width));
+        }
 
         internal void RefreshView() { Invalidate(); }
         internal void RefreshData() { Invalidate(); }
@@ -108,11 +126,11 @@ namespace DevExpress.XtraGrid
         public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
         public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
 
-        Rectangle CellBounds(int rowHandle, GridColumn column)
+        internal Rectangle CellBounds(int rowHandle, GridColumn column)
         {
             int x = 0;
             foreach (var c in View.VisibleColumns) { if (c == column) break; x += c.Width; }
-            return new Rectangle(x, FindPanelHeight + (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
+            return new Rectangle(x - ScrollX, FindPanelHeight + (rowHandle - topRow + 1) * RowHeight, column.Width, RowHeight);
         }
 
         protected override void OnPaint(PaintEventArgs e)
@@ -122,8 +140,9 @@ namespace DevExpress.XtraGrid
             if (view is DevExpress.XtraGrid.Views.Tile.TileView tiles && tiles.IsKanban) { tiles.DrawKanban(e.Graphics); return; }
             if (view == null) return;
             var g = e.Graphics;
-            g.TranslateTransform(0, FindPanelHeight);
             var cols = view.VisibleColumns;
+            UpdateHScroll(cols.Sum(c => c.Width));
+            g.TranslateTransform(-ScrollX, FindPanelHeight);
             int x = 0;
             foreach (var c in cols)
             {
@@ -156,6 +175,8 @@ namespace DevExpress.XtraGrid
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
                     TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
+                    if (c.ShowButtonMode == ShowButtonModeEnum.ShowAlways && c.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit buttons)
+                        foreach (var b in DevExpress.XtraEditors.ViewInfo.ButtonEditViewInfo.ButtonBounds(buttons, r.Size)) ControlPaint.DrawButton(g, r.X + b.X, r.Y, b.Width, b.Height, ButtonState.Normal);
                     cx += c.Width;
                 }
             }

@@ -1,7 +1,7 @@
 // Stand-in for the DevExpress library: DevExpress.XtraGrid.Views.Grid.ViewInfo.GridViewInfo.
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
 {
-    /// <summary>The layout of a grid view; the stand-in lays out no cells.</summary>
+    /// <summary>The layout of a grid view: its cells' places in the grid.</summary>
     public class GridViewInfo
     {
         public GridViewInfo(GridView view) { View = view; }
@@ -11,12 +11,17 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridCellInfo GetGridCellInfo(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column)
         {
             if (column == null || !View.IsValidRowHandle(rowHandle)) return null;
-            return new GridCellInfo(column, rowHandle);
+            return Cell(column, rowHandle);
         }
         public GridCellInfo GetGridCellInfo(GridHitInfo hit)
         {
             if (hit == null || hit.Column == null || !View.IsValidRowHandle(hit.RowHandle)) return null;
-            return new GridCellInfo(hit.Column, hit.RowHandle);
+            return Cell(hit.Column, hit.RowHandle);
+        }
+        GridCellInfo Cell(DevExpress.XtraGrid.Columns.GridColumn column, int rowHandle)
+        {
+            var bounds = View.GridControl?.CellBounds(rowHandle, column) ?? System.Drawing.Rectangle.Empty;
+            return new GridCellInfo(column, rowHandle) { Bounds = bounds, CellValueRect = bounds };
         }
     }
 }
