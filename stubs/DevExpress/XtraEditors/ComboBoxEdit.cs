@@ -25,6 +25,17 @@ namespace DevExpress.XtraEditors
             set { SelectedIndex = Properties.Items.IndexOf(value); }
         }
         protected virtual object ItemValue(object item) { return item; }
+        /// <summary>Up and Down (without Alt) select the item before or after the selected one.</summary>
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            if ((e.KeyCode == Keys.Up || e.KeyCode == Keys.Down) && !e.Alt && !Properties.ReadOnly && Properties.Items.Count > 0)
+            {
+                SelectedIndex = Math.Max(0, Math.Min(Properties.Items.Count - 1, SelectedIndex + (e.KeyCode == Keys.Down ? 1 : -1)));
+                e.Handled = true;
+                return;
+            }
+            base.OnKeyDown(e);
+        }
         /// <summary>The drop-down lists the items by their text.</summary>
         internal override System.Collections.Generic.List<System.Collections.Generic.KeyValuePair<string, object>> PopupItems()
         {

@@ -32,7 +32,8 @@ namespace DevExpress.XtraEditors
             var items = IsHandleCreated && Visible ? PopupItems() : null;
             if (items != null) ShowList(items);
         }
-        /// <summary>The list: a click or Enter on an item makes its value the edit value and closes the drop-down; Escape cancels.</summary>
+        /// <summary>The list: a click or Enter on an item makes its value the edit value and closes the drop-down; Escape cancels;
+        /// the editor has the keyboard again once it is closed.</summary>
         void ShowList(System.Collections.Generic.List<System.Collections.Generic.KeyValuePair<string, object>> items)
         {
             var list = new ListBox { IntegralHeight = false, Width = Math.Max(Width, 120), Font = Font };
@@ -53,7 +54,7 @@ namespace DevExpress.XtraEditors
                 else return false;
                 return true;
             };
-            dropDown.Closed += (s, a) => { dropDown = null; if (picked) ClosePopup(); else CancelPopup(); };
+            dropDown.Closed += (s, a) => { dropDown = null; if (picked) ClosePopup(); else CancelPopup(); Focus(); };
             dropDown.Show(this, new Point(0, Height));
             list.Focus();
         }

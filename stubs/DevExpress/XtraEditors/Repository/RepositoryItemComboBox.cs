@@ -10,7 +10,6 @@ namespace DevExpress.XtraEditors.Repository
     {
         public ItemList Items { get; } = new ItemList();
         public int DropDownRows { get; set; } = 7;
-        public DevExpress.XtraEditors.Controls.TextEditStyles TextEditStyle { get; set; }
         /// <summary>Whether the mouse wheel changes the value only with Ctrl held; kept.</summary>
         public bool UseCtrlScroll { get; set; }
         /// <summary>Item list whose AddRange takes an array, as the designer writes it.</summary>

@@ -8,6 +8,8 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemImageComboBox : RepositoryItemComboBox
     {
+        /// <summary>An image combo box's text is its item's, not typed: a click anywhere on it opens the list.</summary>
+        public RepositoryItemImageComboBox() { TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor; }
             /// <summary>The images the items show (an ImageCollection or ImageList); kept, the items are drawn as text.</summary>
         public object SmallImages { get; set; }
     }
