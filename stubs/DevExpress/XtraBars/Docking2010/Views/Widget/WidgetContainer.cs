@@ -28,14 +28,28 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
         }
         bool CanClose { get { return Document != null && !ShowsMaximized && Allowed(p => p.AllowClose); } }
         bool CanMaximize { get { return Document != null && Allowed(p => p.AllowMaximize); } }
-        Rectangle CloseButton { get { return new Rectangle(Width - 1 - ButtonWidth, 1, ButtonWidth, HeaderHeight - 2); } }
-        Rectangle MaximizeButton { get { return new Rectangle(Width - 1 - ButtonWidth * (CanClose ? 2 : 1), 1, ButtonWidth, HeaderHeight - 2); } }
+        /// <summary>The header's width as far as the user sees it: a window larger than the area holding it (an MDI child
+        /// larger than its parent's) is cut off there, and the header's buttons stay in the part seen.</summary>
+        int HeaderWidth
+        {
+            get
+            {
+                if (!IsHandleCreated) return Width;
+                var own = RectangleToScreen(ClientRectangle);
+                var seen = own;
+                for (var p = Parent; p != null; p = p.Parent) seen.Intersect(p.RectangleToScreen(p.ClientRectangle));
+                // Cut off, the holding area scrolls: its vertical scroll bar stands at the edge seen.
+                return seen.Width > ButtonWidth * 4 && seen.Right < own.Right ? seen.Right - own.Left - SystemInformation.VerticalScrollBarWidth : Width;
+            }
+        }
+        Rectangle CloseButton { get { return new Rectangle(HeaderWidth - 1 - ButtonWidth, 1, ButtonWidth, HeaderHeight - 2); } }
+        Rectangle MaximizeButton { get { return new Rectangle(HeaderWidth - 1 - ButtonWidth * (CanClose ? 2 : 1), 1, ButtonWidth, HeaderHeight - 2); } }
         /// <summary>The visible custom header buttons, right to left before the standard ones, each as wide as its caption.</summary>
         System.Collections.Generic.List<System.Tuple<IButton, Rectangle>> CustomButtons()
         {
             var buttons = new System.Collections.Generic.List<System.Tuple<IButton, Rectangle>>();
             if (Document == null) return buttons;
-            int right = Width - 1 - ButtonWidth * ((CanClose ? 1 : 0) + (CanMaximize ? 1 : 0));
+            int right = HeaderWidth - 1 - ButtonWidth * ((CanClose ? 1 : 0) + (CanMaximize ? 1 : 0));
             for (int i = Document.CustomHeaderButtons.Count - 1; i >= 0; i--)
             {
                 if (!(Document.CustomHeaderButtons[i] is IButton b) || !b.Properties.Visible) continue;
@@ -55,7 +69,7 @@ namespace DevExpress.XtraBars.Docking2010.Views.Widget
             using (var b = new SolidBrush(back.IsEmpty ? SystemColors.ControlLight : back)) g.FillRectangle(b, header);
             g.DrawRectangle(SystemPens.ControlDark, 0, 0, Width - 1, Height - 1);
             var custom = CustomButtons();
-            var text = new Rectangle(6, 0, (custom.Count > 0 ? custom[custom.Count - 1].Item2.Left : Width - ButtonWidth * 2) - 12, HeaderHeight);
+            var text = new Rectangle(6, 0, (custom.Count > 0 ? custom[custom.Count - 1].Item2.Left : HeaderWidth - ButtonWidth * 2) - 12, HeaderHeight);
             TextRenderer.DrawText(g, Document?.Caption ?? "", Font, text, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
             using (var underline = new Font(Font, FontStyle.Underline))
                 foreach (var b in custom)
