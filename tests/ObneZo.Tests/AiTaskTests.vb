@@ -247,7 +247,13 @@ Public Class AiTaskTests
         Dim erledigt = CInt(DorlaVex.C_Data.Table("SELECT ID FROM T_AUFGABE_STATUS WHERE IST_ERLEDIGT = 1").Rows(0)(0))
         OnForm(Of Global.ObneZo.F_AufgabeNGEdit)(Sub() Global.ObneZo.F_AufgabeNGEdit.RunEdit(id),
             Sub(m)
-                m("icbStatus").EditValue = erledigt
+                ' The status box: Down until it shows the done status, as a user's arrow key does.
+                Dim status = CType(m("icbStatus"), DevExpress.XtraEditors.ImageComboBoxEdit)
+                For i = 1 To status.Properties.Items.Count
+                    If Equals(status.EditValue, erledigt) Then Exit For
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(status, {New KeyEventArgs(Keys.Down)})
+                Next
+                Assert.Equal(erledigt, status.EditValue)
                 Click(m("btnSave"))
             End Sub)
         Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_FINISH FROM AUFGABE WHERE ID = " & id).Rows(0)(0)), If(IO.File.Exists(log), IO.File.ReadAllText(log), ""))

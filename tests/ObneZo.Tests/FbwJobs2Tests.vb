@@ -192,6 +192,43 @@ Public Class FbwJobs2Tests
                                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub F_EUDR_ProducersGeoCell_AClickOnItsButton_AddsAPointToTheProducersMap()
+        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
+            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-4', 1, 1, 1)",
+            "INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, NHM_NUMMER, BESCHREIBUNG, MASSE_KG) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
+            "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)")
+        Dim mouse = Sub(c As Control, pEvent As String, pAt As Drawing.Point)
+                        GetType(Control).GetMethod(pEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, pAt.X, pAt.Y, 0)})
+                    End Sub
+        Dim count As Object = Nothing
+        InForm(Of CalneRio.F_EUDR)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "EUDR", 1, False),
+                                   Sub(f)
+                                       ' In the producer's map: Punkt, a click on the map (its name left empty), Speichern.
+                                       Dim named = WhenShown(Of CalneRio.F_GMapBeschreibung)(Sub(d) d.DialogResult = DialogResult.OK)
+                                       Dim drawn = WhenShown(Of CalneRio.F_GMapEditGeo)(
+                                           Sub(g)
+                                               Dim map As Control = M(M(g, "ucMap"), "Map")
+                                               mouse(map, "OnMouseClick", New Drawing.Point(map.Width \ 2, map.Height \ 2))
+                                               Click(g, "bbiSpeichern")
+                                           End Sub)
+                                       Dim shown = WhenShown(Of CalneRio.F_EUDRMap)(Sub(mp) GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(mp, "btnPoint"), {EventArgs.Empty}))
+                                       ' The user's click on the button at the right end of the producer's geo cell.
+                                       Dim gc As Control = M(M(f, "ucEudrKopf"), "gcProduktProducent")
+                                       Dim gv = CType(M(M(f, "ucEudrKopf"), "gvProduktProducent"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                       Dim cell = gv.GetViewInfo().GetGridCellInfo(0, gv.Columns("GEO_ANZAHL")).CellValueRect
+                                       Dim at As New Drawing.Point(cell.Right - 5, cell.Top + cell.Height \ 2)
+                                       mouse(gc, "OnMouseDown", at)
+                                       mouse(gc, "OnMouseUp", at)
+                                       For Each failed In {shown(), drawn(), named()}
+                                           If failed IsNot Nothing Then Throw failed
+                                       Next
+                                       count = gv.GetRowCellValue(0, "GEO_ANZAHL")
+                                   End Sub)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM EUDR_PRODUKT_PRODUZENT_GEOOBJEKT WHERE ID_EUDR_PRODUZENT = 1").Rows(0)(0)))
+        Assert.Equal(1, CInt(count))
+    End Sub
+
     ''' <summary>An other measures' measure's plan page (ucOBRINO_PlanSonstige) in edit mode; pSteps gets the form and the page.</summary>
     Private Sub InOtherMeasuresPlan(pSteps As Action(Of Form, Control))
         Sql("INSERT INTO T_OBRINO_MASSNAHMEN (KURZ, LANG, IST_HOLZEINSCHLAG, IST_PFLEGE, IST_PFLANZUNG, IST_KAEFER, IST_SONSTIGES) VALUES (N'ZB', N'Zaunbau', 0, 0, 0, 0, 1)",

@@ -5,8 +5,9 @@ using DevExpress.XtraEditors.Repository;
 
 namespace DevExpress.XtraBars
 {
-    /// <summary>A bar item holding an editor's value: shown as its caption and an editor made from Edit, whose value becomes
-    /// the item's EditValue when the editor is left or Enter is pressed in it.</summary>
+    /// <summary>A bar item holding an editor's value: shown as its caption and, for a text-kind Edit (text, button, date,
+    /// combo, spin editors), an editor made from it, whose value becomes the item's EditValue when the editor is left or
+    /// Enter is pressed in it.</summary>
     public class BarEditItem : BarItem
     {
         object editValue;
@@ -43,7 +44,7 @@ namespace DevExpress.XtraBars
             internal void ShowEditor(BarEditItem item)
             {
                 if (Editor != null) { Controls.Remove(Editor); Editor.Dispose(); }
-                var editor = Editor = item.Edit?.CreateEditor();
+                var editor = Editor = item.Edit is RepositoryItemTextEdit ? item.Edit.CreateEditor() : null;
                 if (editor == null) return;
                 editor.Width = item.EditWidth > 0 ? item.EditWidth : 100;
                 editor.EditValue = item.EditValue;
