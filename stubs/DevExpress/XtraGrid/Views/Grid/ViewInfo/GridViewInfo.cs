@@ -20,7 +20,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         }
         GridCellInfo Cell(DevExpress.XtraGrid.Columns.GridColumn column, int rowHandle)
         {
-            var bounds = View.GridControl?.CellBounds(rowHandle, column) ?? System.Drawing.Rectangle.Empty;
+            var grid = View.GridControl;
+            var bounds = grid != null && grid.MainView == View ? grid.CellBounds(rowHandle, column) : System.Drawing.Rectangle.Empty;
             return new GridCellInfo(column, rowHandle) { Bounds = bounds, CellValueRect = bounds };
         }
     }
