@@ -90,10 +90,28 @@ namespace DevExpress.XtraGrid
         internal GridColumn ColumnAt(int x)
         {
             if (View == null) return null;
+            x += ScrollX;
             foreach (var c in View.VisibleColumns) { if (x < c.Width) return c; x -= c.Width; }
             return null;
         }
-        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - FindPanelHeight - RowHeight) / RowHeight); } }
+        int VisibleRowCount { get { return Math.Max(1, (ClientSize.Height - FindPanelHeight - RowHeight - (hScroll != null && hScroll.Visible ? hScroll.Height : 0)) / RowHeight); } }
+        // Columns wider than the grid: a scroll bar at the bottom moves them sideways.
+        HScrollBar hScroll;
+        int ScrollX { get { return hScroll != null && hScroll.Visible ? hScroll.Value : 0; } }
+        void UpdateHScroll(int columnsWidth)
+        {
+            if (columnsWidth <= ClientSize.Width && hScroll == null) return;
+            if (hScroll == null)
+            {
+                hScroll = new HScrollBar { Dock = DockStyle.Bottom };
+                hScroll.ValueChanged += (s, e) => { CloseEditor(); Invalidate(); };
+                Controls.Add(hScroll);
+            }
+            hScroll.Visible = columnsWidth > ClientSize.Width;
+            hScroll.LargeChange = Math.Max(1, ClientSize.Width);
+            hScroll.Maximum = Math.Max(0, columnsWidth - 1);
+            hScroll.Value = Math.Min(hScroll.Value, Math.Max(0, columnsWidth - ClientSize.Width));
+        }
 
         internal void RefreshView() { Invalidate(); }
         internal void RefreshData() { Invalidate(); }
@@ -109,13 +127,13 @@ namespace DevExpress.XtraGrid
         public void BeginUpdate() { if (mainView != null) mainView.BeginUpdate(); }
         public void EndUpdate() { if (mainView != null) mainView.EndUpdate(); }
 
-        Rectangle CellBounds(int rowHandle, GridColumn column)
+        internal Rectangle CellBounds(int rowHandle, GridColumn column)
         {
             var view = EditView;
             int x = view == View ? 0 : DetailIndent;
             foreach (var c in view.VisibleColumns) { if (c == column) break; x += c.Width; }
             int line = Lines().Take(VisibleRowCount).TakeWhile(l => view == View ? l.detail != null || l.row != rowHandle : l.detail != view || l.detailRow != rowHandle).Count();
-            return new Rectangle(x, FindPanelHeight + (line + 1) * RowHeight, column.Width, RowHeight);
+            return new Rectangle(x - ScrollX, FindPanelHeight + (line + 1) * RowHeight, column.Width, RowHeight);
         }
 
         // Detail views: an expanded master row is followed by its detail view's header line and rows, indented.
@@ -155,8 +173,9 @@ namespace DevExpress.XtraGrid
             if (view is DevExpress.XtraGrid.Views.Tile.TileView tiles && tiles.IsKanban) { tiles.DrawKanban(e.Graphics); return; }
             if (view == null) return;
             var g = e.Graphics;
-            g.TranslateTransform(0, FindPanelHeight);
             var cols = view.VisibleColumns;
+            UpdateHScroll(cols.Sum(c => c.Width));
+            g.TranslateTransform(-ScrollX, FindPanelHeight);
             int x = 0;
             foreach (var c in cols)
             {
@@ -192,6 +211,8 @@ namespace DevExpress.XtraGrid
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
                     TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
+                    if (c.ShowButtonMode == ShowButtonModeEnum.ShowAlways && c.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit buttons)
+                        foreach (var b in DevExpress.XtraEditors.ViewInfo.ButtonEditViewInfo.ButtonBounds(buttons, r.Size)) ControlPaint.DrawButton(g, r.X + b.X, r.Y, b.Width, b.Height, ButtonState.Normal);
                     cx += c.Width;
                 }
                 if (IsMasterRow(row)) DrawExpandButton(g, y, ((GridView)view).GetMasterRowExpanded(row));
@@ -232,7 +253,7 @@ namespace DevExpress.XtraGrid
                 view.SetFocusedRowFromGrid(line.row);
                 if (line.detailRow < 0) return;
                 line.detail.FocusedRowHandle = line.detailRow;
-                int dx = e.X - DetailIndent;
+                int dx = e.X + ScrollX - DetailIndent;
                 var dcell = line.detail.VisibleColumns.FirstOrDefault(c => (dx -= c.Width) < 0);
                 if (e.Button == MouseButtons.Left && dx < 0 && dcell != null) ShowEditor(line.detail, line.detailRow, dcell);
                 Invalidate();
@@ -243,7 +264,7 @@ namespace DevExpress.XtraGrid
             if (row == view.RowCount && view is GridView nv && nv.OptionsView.NewItemRowPosition == NewItemRowPosition.Bottom && nv.Editable) nv.AddNewRow();
             if (row >= view.RowCount) return;
             view.SetFocusedRowFromGrid(row);
-            if (e.Button == MouseButtons.Left && e.X < DetailIndent && IsMasterRow(row)) { var master = (GridView)view; master.SetMasterRowExpanded(row, !master.GetMasterRowExpanded(row)); return; }
+            if (e.Button == MouseButtons.Left && e.X + ScrollX < DetailIndent && IsMasterRow(row)) { var master = (GridView)view; master.SetMasterRowExpanded(row, !master.GetMasterRowExpanded(row)); return; }
             if (!(view is GridView gv)) return;
             // With multi-select a click selects the row alone, a Ctrl+click (or, with check boxes, a click on the row's box, which
             // is the row here) adds it to the selection or takes it out.
