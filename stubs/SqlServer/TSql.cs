@@ -280,7 +280,7 @@ namespace Microsoft.Data.SqlClient
             var m = Regex.Match(body, @"^UPDATE\s+(\w+)\s+SET\s+(.*?)\s+FROM\s+(\w+)\s+(?:AS\s+)?(\w+)\s+((?:INNER\s+)?JOIN\s+.*?)(?:\s+WHERE\s+(.*))?$", I | RegexOptions.Singleline);
             if (!m.Success || !m.Groups[1].Value.Equals(m.Groups[4].Value, StringComparison.OrdinalIgnoreCase)) return UpdateFromJoined(body, s);
             string set = m.Groups[2].Value, joins = m.Groups[5].Value;
-            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I)) return UpdateFromJoined(body, s);
+            if (set.Count(c => c == '(') != set.Count(c => c == ')') || Regex.IsMatch(joins, @"\b(LEFT|RIGHT|FULL|CROSS|OUTER|APPLY)\b", I) || joins.Contains("(")) return UpdateFromJoined(body, s);
             var from = new List<string>();
             var conds = new List<string>();
             foreach (string part in Regex.Split(joins, @"\b(?:INNER\s+)?JOIN\b", I).Where(p => p.Trim() != ""))

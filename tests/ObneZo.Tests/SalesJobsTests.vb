@@ -1,0 +1,75 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' Sales: new invoices from the invoice wizard's tiles (the node's Neu), receipts with their booked lines; behind the
+''' licence check, on a fresh stand-in database.
+''' </summary>
+Public Class SalesJobsTests
+    Inherits MainWindowTest
+
+    Public Sub New()
+        MyBase.New("sales-jobs-")
+    End Sub
+
+    Private Shared Sub Sql(ParamArray pStatements() As String)
+        For Each q In pStatements
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+    End Sub
+
+    ''' <summary>The outgoing invoices' category KUNDE with its node RECHFA_KUNDE and customer Muster (address 1).</summary>
+    Private Sub Kunde()
+        Sql("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0, 1, 1)",
+            "INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES (N'300', N'Muster', N'Muster')",
+            "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)",
+            "INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)",
+            "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+            "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)")
+    End Sub
+
+    ''' <summary>The tile pTile of the wizard's page clicked, then Next.</summary>
+    Private Shared Sub TileNext(w As Global.ObneZo.F_VermWizzard, pTile As Integer)
+        CType(LogistikJobsTests.M(w.CurrentControl, "tg"), DevExpress.XtraEditors.TileGroup).Items(pTile).PerformItemClick()
+        CType(LogistikJobsTests.M(LogistikJobsTests.M(w, "nbNext"), "Button"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>The invoice node's Neu; pSteps on the wizard once shown. What fails is thrown with the messages shown.</summary>
+    Private Sub InWizard(pSteps As Action(Of Global.ObneZo.F_VermWizzard))
+        Dim failures As New List(Of Exception)
+        ' A step that fails asks whether to give the invoice up: Yes, the wizard closes.
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            Using tm = LogistikJobs2Tests.OnDialog(pSteps, failures)
+                Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "RECHFA_KUNDE", 0)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        If failures.Count > 0 Then Throw New Exception("in the wizard; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub NewInvoice_FromAnOffer_TakesTheOffersCustomerAndGoods()
+        Kunde()
+        Sql("INSERT INTO T_ANGEBOTSTATUS (KURZ, LANG, NUMMER, STANDART, LDNR, FUR_RECHNUNG) VALUES (N'OK', N'Angenommen', N'1', 1, 1, 1)",
+            "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, NUMMER, IST_NETTO, DATUM_FREIGABE, ID_T_ANGEBOTSTATUS) VALUES (1, 1, 1, N'A-1', 1, '2026-03-02', 1)",
+            "INSERT INTO ANGEBOT_KOPF_FREE (ID_ANGEBOT_KOPF) VALUES (1)",
+            "INSERT INTO ANGEBOT_WAREN (ID_ANGEBOT_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, PREIS, ID_T_MWST) VALUES (1, N'Wertastung', 4, 30, 120, 1)")
+        ' The first tile ("from an offer"), Next: the released offers of the category listed, A-1 picked.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+                                  CType(LogistikJobsTests.M(h, "bOK"), Button).PerformClick()
+                              End Sub
+        pick.Start()
+        InWizard(Sub(w) TileNext(w, 0))
+        pick.Dispose()
+        Assert.Equal("1|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ANGEBOT_KOPF_AUS, ID_ADR_KU, ID_T_KAT_ADRESS FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Wertastung|120", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(PREIS AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+End Class
