@@ -35,3 +35,10 @@ GO
 -- The timber's contract price (C_Rech.SetVertragPreise), beside the contract price row it came from.
 ALTER TABLE RECH_HOLZ_HAB ADD VERTRAG_PREIS DECIMAL(18,4) NULL
 GO
+-- Who completed an offer (F_Angebot's completion before its print), and who made it when (the offers' list).
+ALTER TABLE ANGEBOT_KOPF ADD ID_USERS_FREIGABE INT NULL
+GO
+ALTER TABLE ANGEBOT_KOPF ADD ID_USERS INT NULL
+GO
+ALTER TABLE ANGEBOT_KOPF ADD DATUM DATETIME NULL
+GO

@@ -72,4 +72,19 @@ Public Class SalesJobsTests
         Assert.Equal("Wertastung|120", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(PREIS AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub NewInvoice_DownPayment_CustomerChosen_TheHeaderPageShown()
+        Kunde()
+        Dim shown As String = ""
+        ' The down payment's tile, Next: the customer found in the address search, then the header's page with its
+        ' fiscal representative read from the invoice's contract (none here).
+        Using ta = HabJobs2Tests.AddressChosen("Muster")
+            InWizard(Sub(w)
+                         TileNext(w, 4)
+                         shown = String.Join("|", w.CurrentControl.GetType().Name, DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray)
+                     End Sub)
+        End Using
+        Assert.Equal("ucKopf_edit|1|True", shown)
+    End Sub
+
 End Class
