@@ -81,10 +81,45 @@ Public Class SalesJobsTests
         Using ta = HabJobs2Tests.AddressChosen("Muster")
             InWizard(Sub(w)
                          TileNext(w, 4)
-                         shown = String.Join("|", w.CurrentControl.GetType().Name, DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray)
+                         shown = w.CurrentControl.GetType().Name & "|" & String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray)
                      End Sub)
         End Using
         Assert.Equal("ucKopf_edit|1|True", shown)
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_CostLine_Saved_ThenTheReceiptDeleted()
+        Sql("INSERT INTO EINST_NR (MODUL, MANUELL, STANDART) VALUES (N'BELEG', 1, 1)",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
+        ' The receipts node's Neu: the header typed and saved, then on the cost-accounting page a new line of the work
+        ' order A-1 with its quantity and cost.
+        Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "BELEGE", 0)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().Single()
+        Try
+            LogistikJobsTests.M(f, "uctNummer").Value = "B-1"
+            LogistikJobsTests.M(f, "ucnRechnungsBetrag").Value = "80"
+            LogistikJobsTests.M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+            LogistikJobsTests.Click(f, "bbiSpeichern")
+            CType(LogistikJobsTests.M(f, "xtcMain"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(LogistikJobsTests.M(f, "xtpKLR"), DevExpress.XtraTab.XtraTabPage)
+            LogistikJobsTests.Click(f, "bbiNeu")
+            LogistikJobsTests.M(f, "uchAuftrag_Kopf").ValueID = "1"
+            LogistikJobsTests.M(f, "ucnMenge").Value = "1"
+            LogistikJobsTests.M(f, "ucnKostenArt").Value = "80"
+            LogistikJobsTests.Click(f, "bbiSpeichern")
+        Finally
+            f.Dispose()
+        End Try
+        Dim shown = Messages()
+        Assert.True(DorlaVex.C_Data.Table("SELECT ID FROM BELEGE").Rows.Count = 1, shown)
+        Assert.Equal("1|80", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_BELEGE_KOPF, CAST(KOSTEN AS FLOAT) FROM BELEGE").Rows.Cast(Of DataRow).Single().ItemArray))
+        ' The node's Löschen, the question answered Yes: the receipt goes with its line.
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, "BELEGE", "1")
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BELEGE UNION ALL SELECT ID FROM BELEGE_KOPF").Rows.Count)
     End Sub
 
 End Class
