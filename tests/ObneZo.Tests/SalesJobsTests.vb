@@ -122,4 +122,28 @@ Public Class SalesJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM BELEGE UNION ALL SELECT ID FROM BELEGE_KOPF").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub Offer_Printed_TakesTheNextNumberOfItsFormat()
+        Kunde()
+        Sql("INSERT INTO EINST_ANGEBOTNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'AN-XXXX', 1, 0)",
+            "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, DATUM_RECH) VALUES (1, 1, 1, 1, '2026-03-02')",
+            "INSERT INTO ANGEBOT_WAREN (ID_ANGEBOT_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, ID_T_MWST) VALUES (1, N'Wertastung', 4, 30, 1)",
+            "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)",
+            "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
+        ' The offer opened with the node's Bearbeiten, printed; the question whether to complete it answered Yes.
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().Single()
+        Try
+            LogistikJobsTests.Click(f, "bbiAusdruck")
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+            f.Dispose()
+        End Try
+        Dim shown = Messages()
+        Assert.True("AN-0001" = DorlaVex.C_Data.Table("SELECT NUMMER FROM ANGEBOT_KOPF").Rows(0)(0).ToString, shown)
+        Assert.Equal("1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_EINST_ANGEBOTNR, LAST_NUMMER FROM EINST_ANGEBOTNR_NUM").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.True(IO.File.Exists(IO.Path.Combine(_dir, "AN-0001.pdf")), shown)
+    End Sub
+
 End Class
