@@ -1,5 +1,5 @@
 // Stand-in for SQL Server: T-SQL functions that SQLite lacks (CONVERT with its date styles, DATEADD,
-// DATEDIFF, DATEPART, YEAR/MONTH/DAY, LEFT/RIGHT, CHARINDEX), as SQLite functions that TSql calls.
+// DATEDIFF, DATEPART, YEAR/MONTH/DAY, LEFT/RIGHT, CONCAT, CHARINDEX), as SQLite functions that TSql calls.
 using System;
 using System.Globalization;
 using System.Linq;
@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateSum), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoEndCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(CustTransportmittelGet), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateSum), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(Concat), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoEndCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(CustTransportmittelGet), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -187,6 +187,13 @@ namespace Microsoft.Data.SqlClient
                 int n = Math.Max(0, Convert.ToInt32(args[1]));
                 return n >= s.Length ? s : s.Substring(0, n);
             }
+        }
+
+        /// <summary>CONCAT(a, b, ...): the values as text joined, a NULL as empty text.</summary>
+        [SqliteFunction(Name = "CONCAT", Arguments = -1, FuncType = FunctionType.Scalar)]
+        private sealed class Concat : SqliteFunction
+        {
+            public override object Invoke(object[] args) => string.Concat(args.Select(a => Text(a) ?? ""));
         }
 
         [SqliteFunction(Name = "tsql_right", Arguments = 2, FuncType = FunctionType.Scalar)]
