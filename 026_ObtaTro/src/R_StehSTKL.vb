@@ -42,7 +42,7 @@ Partial Public Class R_StehSTKL
             " LEFT JOIN ACL ACL2 ON ACL2.ID = ACL.ID_ACL_2 LEFT JOIN ACL ACL3 ON ACL3.ID = ACL.ID_ACL_3 " &
             " LEFT JOIN ACL ACL4 ON ACL4.ID = ACL.ID_ACL_4 " &
             " LEFT JOIN STEH_PROTOKOLL_KOPF ON ISNULL(STEH_PROTOKOLL_KOPF.ID_ACL_ORG,STEH_PROTOKOLL_KOPF.ID_ACL) = ACL.ID " &
-            " WHERE STEH_PROTOKOLL_KOPF.ID = @ID", par)
+            " WHERE STEH_PROTOKOLL_KOPF.ID = @ID", par, False)
         If tb.Rows.Count = 0 Then Return
         For n As Integer = tb.Columns.Count - 1 To 0 Step -1
             If tb.Rows(0)(n).ToString() <> "" Then
