@@ -173,6 +173,45 @@ Public Class ObneZoReportsTests
         Assert.DoesNotContain("7,000", lines)
     End Sub
 
+    ''' <summary>A standing-timber protocol: two species, the trees of three diameter stages.</summary>
+    Private Sub InsertStandingTimberProtocol()
+        Exec("INSERT INTO ADR (KURZ, VORNAME, NAME, STRASSE, PLZ, ORT) VALUES (N'WB', N'Eva', N'Wald', N'Bergweg 2', N'6800', N'Feldkirch')")
+        Exec("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte'), (N'BU', N'Buche')")
+        Exec("INSERT INTO T_STEH_BHD_STUFEN (STUFE, BHD) VALUES (N'3', 15), (N'5', 25), (N'9', 45)")
+        Exec("INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL, ID_ADR_WB) VALUES (N'SP-12', 1, 1)")
+        Exec("INSERT INTO STEH_PROTOKOLL (ID_STEH_PROTOKOLL_KOPF, ID_T_HOLZART, ID_T_STEH_BHD_STUFEN, STUCK, KUBATUR) VALUES " &
+             "(1, 1, 1, 4, 0.8), (1, 1, 3, 2, 3.0), (1, 1, 3, 1, 1.5), (1, 2, 2, 3, 1.2)")
+    End Sub
+
+    <Fact>
+    Public Sub Pnrx_StandingTimber_SumsTheTreesPerSpeciesAndDiameterStage()
+        InsertStandingTimberProtocol()
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "STEH", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("SP-12", lines)
+        ' Per species: volume, share of stems, stems, mean volume, mean diameter; then the protocol's total.
+        Assert.Contains("Fichte" & vbTab & "5,30" & vbTab & "70,00" & vbTab & "7" & vbTab & "0,76" & vbTab & "28", lines)
+        Assert.Contains("Total" & vbTab & "6,50" & vbTab & "100,00" & vbTab & "10" & vbTab & "0,65" & vbTab & "27", lines)
+        ' The stage/diameter rows with each species' stems and volume.
+        Assert.Contains("9/45" & vbTab & "3" & vbTab & "4,5" & vbTab & vbTab, lines)
+    End Sub
+
+    <Fact>
+    Public Sub Pnrx_StandingTimberSizeClasses_SumsTheTreesPerSpeciesInTheClassesOfTheirStages()
+        InsertStandingTimberProtocol()
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "STEH_STKL", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        ' Stages 3 and 5 are in class II, stage 9 in class III (the report's caption: I 1-2, II 3-5, III 6-9, IV 10-14, V 15-24).
+        Assert.Contains(lines, Function(l) l.StartsWith("FI" & vbTab & "0" & vbTab & ",00" & vbTab & "4" & vbTab & ",80" & vbTab & "3" & vbTab & "4,50" & vbTab))
+        Assert.Contains(lines, Function(l) l.StartsWith("Summe" & vbTab & "0" & vbTab & "0" & vbTab & "7" & vbTab) AndAlso l.Contains(vbTab & "3" & vbTab & "4,5" & vbTab) AndAlso l.Contains(vbTab & "10" & vbTab & "6,5" & vbTab))
+    End Sub
+
     <Fact>
     Public Sub Pnrx_ForestCareContract_SavesTheContractWithItsPlanProofAndPlots()
         Exec("INSERT INTO ADR (KURZ, VORNAME, NAME, STRASSE, PLZ, ORT) VALUES (N'WALD', N'Eva', N'Wald', N'Bergweg 2', N'6800', N'Feldkirch')")
