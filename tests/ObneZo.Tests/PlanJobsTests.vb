@@ -422,10 +422,8 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
     End Sub
 
-    ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
-    ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field, or
-    ''' pTyped typed there).</summary>
-    Private Sub NewObjectType(Optional pTyped As String = Nothing)
+    ''' <summary>A timer that, once a selection list (ObraBex GridHelp) shows, picks its first row with OK.</summary>
+    Friend Shared Function GridHelpFirstRowPicker() As Timer
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
@@ -434,6 +432,14 @@ Public Class PlanJobsTests
                                   CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
                                   CType(LogistikJobsTests.M(h, "bOK"), Button).PerformClick()
                               End Sub
+        Return pick
+    End Function
+
+    ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
+    ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field, or
+    ''' pTyped typed there).</summary>
+    Private Sub NewObjectType(Optional pTyped As String = Nothing)
+        Dim pick = GridHelpFirstRowPicker()
         pick.Start()
         InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
                                                Sub(f)

@@ -57,14 +57,7 @@ Public Class SalesJobsTests
             "INSERT INTO ANGEBOT_KOPF_FREE (ID_ANGEBOT_KOPF) VALUES (1)",
             "INSERT INTO ANGEBOT_WAREN (ID_ANGEBOT_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH, PREIS, ID_T_MWST) VALUES (1, N'Wertastung', 4, 30, 120, 1)")
         ' The first tile ("from an offer"), Next: the released offers of the category listed, A-1 picked.
-        Dim pick As New Timer With {.Interval = 200}
-        AddHandler pick.Tick, Sub()
-                                  Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
-                                  If h Is Nothing Then Exit Sub
-                                  pick.Stop()
-                                  CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-                                  CType(LogistikJobsTests.M(h, "bOK"), Button).PerformClick()
-                              End Sub
+        Dim pick = PlanJobsTests.GridHelpFirstRowPicker()
         pick.Start()
         InWizard(Sub(w) TileNext(w, 0))
         pick.Dispose()
