@@ -121,23 +121,20 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Vertrag_ArtPos_GoodsLineSaved_IsListed()
+    Public Sub F_Vertrag_ArtPos_GoodsLineFromTheCatalogueSaved_IsListed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, KURZ, LANG, BEZEICHNUNG, ID_T_ME, ID_T_MWST, IST_NETTO) VALUES (N'100', N'FP', N'Forstpflanzen', N'Fichte 3j', 1, 1, 1)")
         Dim failures As New List(Of Exception), listed As String = ""
         InContract(
             Sub(f)
                 Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
                     Sub(w)
-                        ' A line typed by hand, not picked from the goods catalogue.
-                        M(w, "bciWarenkatalog").Checked = False
-                        Click(w, "bbiNeu")
-                        M(w, "ucnNummer").Value = "7"
-                        M(w, "uctBezeichnung").Value = "Forstpflanzen"
-                        M(w, "ucnMenge").Value = "10"
+                        ' A contract's new line is picked from the goods catalogue (its only source).
+                        Using tk = LogistikJobs2Tests.OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(Sub(k) Click(k, "bbiAuswahl"), failures)
+                            Click(w, "bbiNeu")
+                        End Using
                         M(w, "ucnEinhpreisNetto").Value = "12"
-                        M(w, "uchMwst").ValueID = "1"
-                        M(w, "uchEinheit").ValueID = "1"
                         Click(w, "bbiSpeichern")
                         Dim gv = M(w, "gvRechWaren")
                         listed = gv.RowCount & "|" & gv.GetDataRow(gv.FocusedRowHandle)("BEZEICHNUNG") & "|" & gv.GetDataRow(gv.FocusedRowHandle)("T_ME_KURZ")
@@ -146,8 +143,8 @@ Public Class VertragJobsTests
                 End Using
             End Sub)
         If failures.Count > 0 Then Throw New Exception("in the goods lines; messages: " & Messages(), failures(0))
-        Assert.Equal("1|Forstpflanzen|Stk", listed)
-        Assert.Equal("7|Forstpflanzen|10|12", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, BEZEICHNUNG, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM VERTRAG_WAREN WHERE ID_VERTRAG_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|Fichte 3j|Stk", listed)
+        Assert.Equal("100|FP|Fichte 3j|12|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, KURZ, BEZEICHNUNG, CAST(PREIS_EINH AS FLOAT), ID_T_MWST, ID_WARENKATALOG_NUR_INFO FROM VERTRAG_WAREN WHERE ID_VERTRAG_KOPF = 1").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
