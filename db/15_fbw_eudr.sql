@@ -11,6 +11,12 @@ ALTER TABLE T_OPERATOR_TYPE ADD UNZULASSIG BIT NOT NULL DEFAULT 0
 GO
 ALTER TABLE T_OPERATOR_TYPE ADD LDNR INT NULL
 GO
+-- The roles C_EUDR.GetOperatorTypeId looks up by WERT for a new statement, and the role picker offers.
+INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT, LDNR) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR', 1),
+    (N'VOP', N'Bevollmächtigter Vertreter eines Marktteilnehmers', N'REPRESENTATIVE_OPERATOR', 2),
+    (N'MSPO', N'Kleinst- oder kleiner Primärerzeuger', N'MICRO_OPERATOR', 3),
+    (N'VMSPO', N'Bevollmächtigter Vertreter eines Kleinst- oder kleinen Primärerzeugers', N'REPRESENTATIVE_MSPO', 4)
+GO
 ALTER TABLE EUDR_KOPF ADD ID_T_ACTIVITY_TYPE INT NULL
 GO
 -- The customs tariff headings a product is picked from (ucEUDR's products' grid).

@@ -75,7 +75,6 @@ Public Class AddressPlanJobsTests
                        "INSERT INTO T_LAGERGRUPPE (KURZ, ID_T_LAGERBEREICH, UNZULASSIG) VALUES (N'Halle', 1, 0)",
                        "INSERT INTO T_LAGER (KURZ, ID_T_LAGERGRUPPE, UNZULASSIG) VALUES (N'Hof', 1, 0)",
                        "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, MENGE_ZUGANG) VALUES (1, 10)",
-                       "INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
                        "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-1', 1, 1, 1)"}
             DorlaVex.C_Data.ExecuteSQL(s)
         Next

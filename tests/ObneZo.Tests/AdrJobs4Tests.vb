@@ -265,6 +265,28 @@ Public Class AdrJobs4Tests
     End Sub
 
     <Fact>
+    Public Sub EudrTab_ANewStatement_TakesTheOperatorRole_SavedLinkedAndListed()
+        Dim listed As String = ""
+        Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
+                                                      ' Neu: the statement's editor, its role given by the address (no small primary operator).
+                                                      AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(uc, "bbiEUDR_New"),
+                                                                              AdrJobs3Tests.StepOn(Of CalneRio.F_EUDREdit)(Sub(f)
+                                                                                                                               AdrJobs3Tests.Click(f, "bbiBearbeiten")
+                                                                                                                               Value(AdrJobs3Tests.Field(Of Object)(f, "ucEudrKopf"), "uctName", "EUDR-2026-5")
+                                                                                                                               AdrJobs3Tests.Click(f, "bbiSpeichern")
+                                                                                                                               ' A refused save is given up, as a user gives it up, so the editor closes.
+                                                                                                                               If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSpeichern").Enabled Then AdrJobs3Tests.Click(f, "bbiAbbrechen")
+                                                                                                                               AdrJobs3Tests.Click(f, "bbiClose")
+                                                                                                                           End Sub))
+                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrJobs3Tests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
+                                                      listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString & ";" & gv.GetRowCellValue(r, "T_OPERATOR_TYPE_KURZ").ToString))
+                                                  End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("EUDR-2026-5;OP", listed)
+        Assert.Equal("1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR, ID_EUDR_KOPF FROM ADR_EUDR_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub SubsidiesTab_AGrantSavedAndListed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'FBG', N'Forstbetriebsgemeinschaft', N'WBFBG')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")

@@ -105,7 +105,6 @@ Public Class FbwJobs2Tests
     ''' <summary>The EUDR node's Neu: the statement's own (not a represented operator's) picked in F_EUDR_Neu, then the new
     ''' statement's F_EUDR, in edit mode.</summary>
     Private Sub InNewStatement(pSteps As Action(Of CalneRio.F_EUDR))
-        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')")
         Dim neu As Func(Of Exception) = Nothing
         InForm(Of CalneRio.F_EUDR)(Sub()
                                        neu = WhenShown(Of CalneRio.F_EUDR_Neu)(
@@ -179,8 +178,7 @@ Public Class FbwJobs2Tests
 
     <Fact>
     Public Sub F_EUDR_CimPage_ShowsTheStatementsNotes()
-        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
-            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-2', 1, 1, 1)",
+        Sql("INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-2', 1, 1, 1)",
             "INSERT INTO CIM_KOPF (NUMMER, ID_ACL, ID_ACL_ORG) VALUES (N'CIM-1', 1, 1)",
             "INSERT INTO CIM_KOPF (NUMMER, ID_ACL, ID_ACL_ORG) VALUES (N'CIM-2', 1, 1)",
             "INSERT INTO CIM_KOPF_EUDR_KOPF (ID_EUDR_KOPF, ID_CIM_KOPF) VALUES (1, 2)")
@@ -194,8 +192,7 @@ Public Class FbwJobs2Tests
 
     <Fact>
     Public Sub F_EUDR_ProducersGeoCell_AClickOnItsButton_AddsAPointToTheProducersMap()
-        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
-            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-4', 1, 1, 1)",
+        Sql("INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-4', 1, 1, 1)",
             "INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, NHM_NUMMER, BESCHREIBUNG, MASSE_KG) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
             "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)")
         Dim mouse = Sub(c As Control, pEvent As String, pAt As Drawing.Point)

@@ -64,8 +64,7 @@ Public Class FbwJobs3Tests
 
     <Fact>
     Public Sub F_EUDR_TimberEntriesPage_ListsTheStatementsEntries()
-        Sql("INSERT INTO T_OPERATOR_TYPE (KURZ, LANG, WERT) VALUES (N'OP', N'Marktteilnehmer', N'OPERATOR')",
-            "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-3', 1, 1, 1)",
+        Sql("INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-3', 1, 1, 1)",
             "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Schlag 1', 1), (N'Schlag 2', 1)",
             "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
             "INSERT INTO HAB (ID_HAB_KOPF, KUBATUR) VALUES (1, 12.5), (2, 7.5)",

@@ -251,8 +251,7 @@ Public Class FbwJobsMainWindowTests
         LanviVo.C_Optionen.SetText("EUDR_URL", "https://eudr.invalid/tracesnt")
         LanviVo.C_Optionen.SetText("EUDR_CLIENT_ID", "eudr-test")
         LanviVo.C_Optionen.SetText("EUDR_SERVICE_VERSION", "1.4")
-        For Each s In {"INSERT INTO T_OPERATOR_TYPE (KURZ, WERT) VALUES (N'OP', N'OPERATOR')",
-                       "INSERT INTO T_NATIONEN (KURZ_INTER, LANG, KURZ_NATIO) VALUES (N'D', N'Deutschland', N'DE')",
+        For Each s In {"INSERT INTO T_NATIONEN (KURZ_INTER, LANG, KURZ_NATIO) VALUES (N'D', N'Deutschland', N'DE')",
                        "INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG, EUDR_USERNAME, EUDR_PASSWORT) VALUES (N'FBG', N'801', N'FBG Nord', 0, N'fbg-nord', N'" & LanreTo.C_Password.PasswordEncryptSet("geheim") & "')",
                        "INSERT INTO EUDR_KOPF (NAME, ID_T_OPERATOR_TYPE, ID_T_NATIONEN_ACTIVITY, ID_ACL, DATUM) VALUES (N'EUDR-2026-1', 1, 1, 1, GETDATE())",
                        "INSERT INTO ADR_EUDR_KOPF (ID_ADR, ID_EUDR_KOPF) VALUES (1, 1)"}

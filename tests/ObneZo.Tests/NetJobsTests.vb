@@ -221,7 +221,10 @@ Public Class NetJobsTests
         MailAccount("LOGISTIK_JALVEVIA")
         MailAccount("VERSANDMODUL")
         WriteRight("RECHFA_KUNDE")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1)")
+        ' The category's standard invoice template: the document the mail carries, rendered to PDF.
+        Dim template As String = Path.Combine(_dir, "RECH_Kunde.repx")
+        File.WriteAllText(template, "namespace XtraReportSerialization { }")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, TEMPLATE_PATH_STANDART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, @T)", {DorlaVex.C_Data.ParBindNVarCh("T", 500, template)})
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZ, NAME, EMAIL) VALUES (N'300', N'SAEGE', N'Saegewerk Huber', N'huber@wald.example')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, RE_NUMMER, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 1, N'RE-1', 1, 0)")
         RunInNode("RECHFA_KUNDE", "bbiVersandMailAddBckg")
@@ -229,6 +232,12 @@ Public Class NetJobsTests
         Dim mail = Assert.Single(_smtp.Mails)
         Assert.Equal("huber@wald.example", mail.Key)
         Assert.Contains("From: buero@forst.example", mail.Value)
+        Dim pdf = DirectCast(Assert.Single(MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes(mail.Value))).Attachments), MimeKit.MimePart)
+        Assert.Equal("RECHFA_KUNDE_1.pdf", pdf.FileName)
+        Using ms As New MemoryStream
+            pdf.Content.DecodeTo(ms)
+            Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(ms.ToArray()))
+        End Using
         Dim queued = DorlaVex.C_Data.Table("SELECT MODUL, ID_KOPF, IST_EMAIL, IST_BEARBEITUNG FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL").Rows.Cast(Of DataRow).Single()
         Assert.Equal("RECHFA_KUNDE|1|True|False", String.Join("|", queued.ItemArray))
     End Sub
