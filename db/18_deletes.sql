@@ -32,7 +32,7 @@ ALTER TABLE HAB_ZERT_EK ADD UNZULASSIG BIT NOT NULL DEFAULT 0
 GO
 ALTER TABLE HAB_ZERT_VK ADD UNZULASSIG BIT NOT NULL DEFAULT 0
 GO
--- A pile's logistics quantities and values (F_HAB_Polter_Mengen; its Aktualisieren runs cust_wfp_POLTER_LOGISTIK_UPD, its
+-- A pile's logistics quantities and values (F_BELLEREL_Polter_Mengen; its Aktualisieren runs cust_wfp_POLTER_LOGISTIK_UPD, its
 -- info reads who made and changed the row).
 CREATE TABLE POLTER_LOGISTIK (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, ID_POLTER INT NOT NULL, ID_T_ME INT NULL,
     UFAKT_KUBATUR DECIMAL(18,6) NULL, URSPRUNG_MENGE DECIMAL(18,4) NULL, DISPO_MENGE DECIMAL(18,4) NULL,

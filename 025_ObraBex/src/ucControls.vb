@@ -69,9 +69,12 @@ Public Module ucControls
     End Sub
 
     ''' <summary>
-    ''' Fits the control's height to its visible children (caption, editor, long text).
+    ''' Lays out the editor of a control with a hidden caption and fits the height to its visible children.
     ''' </summary>
     Public Sub SetSizeValue(ByVal pControl As Control)
+        ' A control whose caption is hidden shows its editor alone, over the control's width.
+        Dim ed As Control = pControl.Controls("txtValue")
+        If ed IsNot Nothing AndAlso Not CallByName(pControl, "ValueCaptionVisible", CallType.Get) Then ed.SetBounds(0, 0, pControl.Width, ed.Height)
         Dim h As Integer = 0
         For Each c As Control In pControl.Controls
             If c.Visible Then h = Math.Max(h, c.Bottom)

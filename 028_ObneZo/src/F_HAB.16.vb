@@ -48,7 +48,7 @@ Partial Public Class F_HAB
                     Exit Sub
                 End If
 
-                Dim cl_PolterMenge As New F_HAB_Polter_Mengen
+                Dim cl_PolterMenge As New F_BELLEREL_Polter_Mengen
                 cl_PolterMenge.Run(ucTabPolter.FocusedPolterID, bolReadOnly)
                 cl_PolterMenge.Dispose()
 

@@ -3,7 +3,7 @@ Imports LanviVo
 Imports DorlaVex
 Imports CalneRio
 
-Partial Public Class F_HAB_Polter_Mengen
+Partial Public Class F_BELLEREL_Polter_Mengen
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     ''' <summary>

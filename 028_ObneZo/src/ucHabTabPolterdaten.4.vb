@@ -379,7 +379,7 @@ Partial Public Class ucHabTabPolterdaten
             Exit Sub
         End If
 
-        Dim objMengen As New F_HAB_Polter_Mengen
+        Dim objMengen As New F_BELLEREL_Polter_Mengen
         objMengen.Run(lId, IsReadOnly)
         objMengen.Dispose()
     End Sub

@@ -306,4 +306,33 @@ Public Class HabJobs2Tests
         Assert.Equal("2|3|", String.Join("|", Ids("SELECT ID FROM HAB_LOS_KOPF"), Ids("SELECT ID FROM HAB"), Ids("SELECT ID FROM HAB_LOS_KOPF_DOKUMENTE")))
     End Sub
 
+    <Fact>
+    Public Sub PileQuantities_OpenedFromThePileTab_ShownAsStoredAndInSolidCubicMetres()
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM) VALUES (N'rm', N'Raummeter', 0), (N'fm', N'Festmeter', 1)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P1', 1)",
+                       "INSERT INTO POLTER_LOGISTIK (ID_POLTER, ID_T_ME, UFAKT_KUBATUR, URSPRUNG_MENGE, DPR_VERKAUF) VALUES (1, 1, 0.8, 12.5, 40)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the pile tab's map
+        ' The list opened with the node's Bearbeiten; Mengen on its pile: each figure as stored and converted by the factor.
+        Dim shown As String = ""
+        Dim inDialog As New List(Of Exception)
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPolterdaten")
+                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BELLEREL_Polter_Mengen)(
+                    Sub(d) shown = String.Join(" ", {"uchMe", "uchMe2", "ucnURSPRUNG_MENGE", "ucnURSPRUNG_MENGE2", "ucnDPR_VERKAUF", "ucnDPR_VERKAUF2"}.Select(Function(n) Field(Of Object)(d, n).Value.ToString)), inDialog)
+                Try
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(xtc.SelectedTabPage.Controls(0), "bbiMengen").PerformClick()
+                Finally
+                    tm.Dispose()
+                End Try
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Empty(inDialog)
+        Assert.Equal("rm fm 12,500 10,000 40,0000 50,0000", shown)
+    End Sub
 End Class

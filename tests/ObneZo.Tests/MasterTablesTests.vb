@@ -133,6 +133,25 @@ Public Class MasterTablesTests
     End Sub
 
     <Fact>
+    Public Sub GoodsGroup_SavedWithItsUnit_IsListedWithIt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        Dim listed As String = ""
+        Dim shown = InTable(Of CalneRio.F_A_T_WAREN_GR)("TABELLE", 55, ' the goods groups, their unit picked from the units of measure
+                            Sub(d)
+                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                m("uctNummer").Value = "10"
+                                m("uctLang").Value = "Rundholz"
+                                m("uchWarenEinh").ValueFillByID("1")
+                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvGruppe").GetRowCellValue(0, "T_ME_KURZ").ToString
+                            End Sub)
+        Assert.Equal("", shown)
+        Assert.Equal("fm", listed)
+        Assert.Equal({"10 1"}, DorlaVex.C_Data.Table("SELECT NUMMER, ID_T_ME FROM T_WAREN_GR").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub AddressCategory_SavedFromItsTableRow_IsListed()
         Dim listed As Integer
         Dim shown = InTable(Of CalneRio.F_A_T_KAT_ADRESSE)("TABELLE", 8, ' the address categories, a form over its own repository
