@@ -151,8 +151,8 @@ Public Class CimIzJobsTests
                                  Assert.Equal(1, d.RowCount)
                                  ' The line's cell clicked and its tick button (+) pressed.
                                  LogistikJobsTests.ClickCell(d, 0, "ID_CIM_KOPF")
-                                 Dim edit = CType(d.Columns.ColumnByFieldName("ID_CIM_KOPF").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
-                                 edit.RaiseButtonClick(New DevExpress.XtraEditors.ButtonEdit(), edit.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).Single(Function(b) CStr(b.Tag) = "CHECK"))
+                                 Dim plus = CType(d.ActiveEditor, Control).Controls.OfType(Of Label).Single(Function(b) b.Text = "+")
+                                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(plus, {EventArgs.Empty})
                                  Assert.True(CBool(d.GetRowCellValue(0, "AUSWAHL")))
                              End Sub)
     End Sub

@@ -20,5 +20,21 @@ namespace DevExpress.XtraEditors
             ButtonPressed?.Invoke(this, new ButtonPressedEventArgs(button));
             ButtonClick?.Invoke(this, new ButtonPressedEventArgs(button));
         }
+        /// <summary>The visible buttons stand at the right end (the last rightmost); a click on one is a click of it. The
+        /// popup and spin editors built on this one open and step by their own means.</summary>
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
+            if (GetType() != typeof(ButtonEdit)) return;
+            foreach (var b in Properties.Buttons)
+            {
+                if (!b.Visible) continue;
+                var button = new Label { Dock = DockStyle.Right, Width = b.Width > 0 ? b.Width : SystemInformation.VerticalScrollBarWidth + 4, Enabled = b.Enabled, Cursor = Cursors.Default,
+                    BorderStyle = BorderStyle.FixedSingle, TextAlign = ContentAlignment.MiddleCenter, BackColor = SystemColors.Control,
+                    Text = !string.IsNullOrEmpty(b.Caption) ? b.Caption : b.Kind == ButtonPredefines.Plus ? "+" : b.Kind == ButtonPredefines.Minus ? "-" : b.Kind == ButtonPredefines.Delete ? "x" : "..." };
+                button.Click += (s, e) => PerformClick(b);
+                Controls.Add(button);
+            }
+        }
     }
 }

@@ -15,6 +15,16 @@ namespace DevExpress.XtraEditors.Repository
         /// <summary>Raised when a button is pressed, before ButtonClick.</summary>
         public event ButtonPressedEventHandler ButtonPressed;
         /// <summary>Raises ButtonPressed and ButtonClick for one of the buttons (what a click on it does).</summary>
+        /// <summary>A button editor with these buttons; a click of one is a click of these settings' button.</summary>
+        public override BaseEdit CreateEditor()
+        {
+            if (GetType() != typeof(RepositoryItemButtonEdit)) return base.CreateEditor();
+            var e = new ButtonEdit();
+            e.Properties.Buttons.Clear();
+            foreach (var b in Buttons) e.Properties.Buttons.Add(b);
+            e.ButtonClick += (s, a) => RaiseButtonClick(s, a.Button);
+            return e;
+        }
         public void RaiseButtonClick(object sender, EditorButton button) { ButtonPressed?.Invoke(sender, new ButtonPressedEventArgs(button)); ButtonClick?.Invoke(sender, new ButtonPressedEventArgs(button)); }
     }
 }
