@@ -11,7 +11,6 @@ namespace DevExpress.XtraTab
         public void BeginUpdate() { SuspendLayout(); }
         public void EndUpdate() { ResumeLayout(true); }
         XtraTabPage lastPage;
-        bool restoring;
         /// <summary>Whether the header texts run across or up; the WinForms tabs are drawn as they are.</summary>
         public TabOrientation HeaderOrientation { get; set; }
         public TabButtons HeaderButtons { get; set; } = TabButtons.Default;
@@ -28,7 +27,6 @@ namespace DevExpress.XtraTab
         protected override void OnSelecting(TabControlCancelEventArgs e)
         {
             base.OnSelecting(e);
-            if (restoring) return;
             if (e.TabPage is XtraTabPage page && !page.PageEnabled) { e.Cancel = true; return; }
             var args = new TabPageChangingEventArgs(lastPage, e.TabPage as XtraTabPage);
             SelectedPageChanging?.Invoke(this, args);
@@ -37,7 +35,6 @@ namespace DevExpress.XtraTab
         protected override void OnSelectedIndexChanged(System.EventArgs e)
         {
             base.OnSelectedIndexChanged(e);
-            if (restoring) return;
             var prev = lastPage;
             lastPage = SelectedTabPage;
             SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(prev, lastPage));
@@ -55,12 +52,10 @@ namespace DevExpress.XtraTab
         /// <summary>All pages in their order; the underlying TabControl holds the visible ones as its tabs.</summary>
         internal readonly System.Collections.Generic.List<XtraTabPage> Pages = new System.Collections.Generic.List<XtraTabPage>();
         public new XtraTabPageCollection TabPages { get { return new XtraTabPageCollection(this); } }
-        /// <summary>Shows a tab for each visible page, in the pages' order, and none for a hidden one. The selected page
-        /// stays selected; where it was hidden, the page now at its place is shown and selected.</summary>
+        /// <summary>Shows a tab for each visible page, in the pages' order, and none for a hidden one.</summary>
         internal void ShowTabs()
         {
             var tabs = base.TabPages;
-            var sel = SelectedTab;
             int at = 0;
             foreach (var p in Pages)
             {
@@ -68,10 +63,6 @@ namespace DevExpress.XtraTab
                 if (!tabs.Contains(p)) tabs.Insert(at, p);
                 at++;
             }
-            // A tab put in or taken out before the selected one leaves the TabControl's selected index where it was, and
-            // the page that comes to stand there is not shown.
-            if (sel != null && tabs.Contains(sel)) { restoring = true; SelectedTab = sel; restoring = false; }
-            else SelectedTab?.Show();
         }
     }
 }
