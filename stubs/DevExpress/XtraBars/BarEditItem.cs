@@ -32,7 +32,7 @@ namespace DevExpress.XtraBars
         {
             box = new EditBox();
             box.ShowEditor(this);
-            return new ToolStripControlHost(box);
+            return new DevExpress.Utils.ControlHost(box);
         }
         /// <summary>The item's caption (its Text) and its editor side by side.</summary>
         sealed class EditBox : FlowLayoutPanel

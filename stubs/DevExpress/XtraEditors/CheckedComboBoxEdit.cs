@@ -41,7 +41,7 @@ namespace DevExpress.XtraEditors
             var list = new CheckedListBox { CheckOnClick = true, Width = Math.Max(Width, 150), Height = 120 };
             foreach (var item in Properties.Items) list.Items.Add(item, item.CheckState == CheckState.Checked);
             var host = new ToolStripDropDown { Padding = Padding.Empty };
-            host.Items.Add(new ToolStripControlHost(list) { Padding = Padding.Empty });
+            host.Items.Add(new DevExpress.Utils.ControlHost(list) { Padding = Padding.Empty });
             host.Closed += (s, a) =>
             {
                 for (int i = 0; i < list.Items.Count; i++)

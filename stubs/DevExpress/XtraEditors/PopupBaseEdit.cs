@@ -42,7 +42,7 @@ namespace DevExpress.XtraEditors
             list.SelectedIndex = items.FindIndex(i => Equals(i.Value, EditValue));
             var shown = new ListDropDown { Padding = Padding.Empty };
             dropDown = shown;
-            dropDown.Items.Add(new ToolStripControlHost(list) { Padding = Padding.Empty, AutoSize = false, Size = list.Size });
+            dropDown.Items.Add(new DevExpress.Utils.ControlHost(list) { Padding = Padding.Empty, AutoSize = false, Size = list.Size });
             bool picked = false;
             Action pick = () => { if (list.SelectedIndex < 0) return; picked = true; EditValue = items[list.SelectedIndex].Value; shown.Close(); };
             list.MouseClick += (s, a) => pick();
