@@ -45,8 +45,8 @@ Partial Public Class R_Angebot
         tblDatenZusText.Rows.Add(rowZusTextDaten)
 
         ' The one-row table is attached to sdsReport, linked from ID of
-        ' midetor_REP_ANGEBOT_KOPF_SEL to ID_KOPF, so the rich texts can reference its fields.
-        ReportComm.C_ReportHelper.AddDatatableToReport(sdsReport, tblDatenZusText, "ZUSTEXT_DATEN", "midetor_REP_ANGEBOT_KOPF_SEL", "ID", "ID_KOPF")
+        ' wfp_REP_ANGEBOT_KOPF_SEL to ID_KOPF, so the rich texts can reference its fields.
+        ReportComm.C_ReportHelper.AddDatatableToReport(sdsReport, tblDatenZusText, "ZUSTEXT_DATEN", "wfp_REP_ANGEBOT_KOPF_SEL", "ID", "ID_KOPF")
     End Sub
 
     Private Sub XtraReport1_BeforePrint(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.BeforePrint
@@ -71,22 +71,22 @@ Partial Public Class R_Angebot
             Me.drbArtikel.Visible = False
         End If
 
-        ' The placeholders become bracketed field references to midetor_REP_ANGEBOT_KOPF_SEL. The
+        ' The placeholders become bracketed field references to wfp_REP_ANGEBOT_KOPF_SEL. The
         ' report resolves them when printing, using the format after "!": one decimal for percent,
         ' no decimals for days, and dd.MM.yyyy for the date.
         xrtSkonto1_perc.Text = "{0}% Skonto bei Zahlung innerhalb {1} Tagen bis zum {2}" _
-                .Replace("{0}", "[midetor_REP_ANGEBOT_KOPF_SEL.SKONTO1!n1]") _
-                .Replace("{1}", "[midetor_REP_ANGEBOT_KOPF_SEL.SKONTOTAGE1!n0]") _
-                .Replace("{2}", "[midetor_REP_ANGEBOT_KOPF_SEL.DATUM_SKONTO1!dd.MM.yyyy]")
+                .Replace("{0}", "[wfp_REP_ANGEBOT_KOPF_SEL.SKONTO1!n1]") _
+                .Replace("{1}", "[wfp_REP_ANGEBOT_KOPF_SEL.SKONTOTAGE1!n0]") _
+                .Replace("{2}", "[wfp_REP_ANGEBOT_KOPF_SEL.DATUM_SKONTO1!dd.MM.yyyy]")
 
         xrtSkonto2_perc.Text = "{0}% Skonto bei Zahlung innerhalb {1} Tagen bis zum {2}" _
-                .Replace("{0}", "[midetor_REP_ANGEBOT_KOPF_SEL.SKONTO2!n1]") _
-                .Replace("{1}", "[midetor_REP_ANGEBOT_KOPF_SEL.SKONTOTAGE2!n0]") _
-                .Replace("{2}", "[midetor_REP_ANGEBOT_KOPF_SEL.DATUM_SKONTO2!dd.MM.yyyy]")
+                .Replace("{0}", "[wfp_REP_ANGEBOT_KOPF_SEL.SKONTO2!n1]") _
+                .Replace("{1}", "[wfp_REP_ANGEBOT_KOPF_SEL.SKONTOTAGE2!n0]") _
+                .Replace("{2}", "[wfp_REP_ANGEBOT_KOPF_SEL.DATUM_SKONTO2!dd.MM.yyyy]")
 
         Me.xrlRechBetragZahlbar.Text = "Rechnungsbetrag Zahlbar innerhalb {0} Tagen bis zum {1}" _
-                .Replace("{0}", "[midetor_REP_ANGEBOT_KOPF_SEL.NETTOTAGE!n0]") _
-                .Replace("{1}", "[midetor_REP_ANGEBOT_KOPF_SEL.DATUM_NETTO!dd.MM.yyyy]")
+                .Replace("{0}", "[wfp_REP_ANGEBOT_KOPF_SEL.NETTOTAGE!n0]") _
+                .Replace("{1}", "[wfp_REP_ANGEBOT_KOPF_SEL.DATUM_NETTO!dd.MM.yyyy]")
 
         ' The label grows to fit the text on one line instead of wrapping.
         Me.xrlRechBetragZahlbar.AutoWidth = True

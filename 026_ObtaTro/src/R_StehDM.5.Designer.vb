@@ -16,43 +16,43 @@ Partial Class R_StehDM
         Dim RelationColumnInfo5 As DevExpress.DataAccess.Sql.RelationColumnInfo = New DevExpress.DataAccess.Sql.RelationColumnInfo()
         Dim MasterDetailInfo6 As DevExpress.DataAccess.Sql.MasterDetailInfo = New DevExpress.DataAccess.Sql.MasterDetailInfo()
         Dim RelationColumnInfo6 As DevExpress.DataAccess.Sql.RelationColumnInfo = New DevExpress.DataAccess.Sql.RelationColumnInfo()
-        MasterDetailInfo1.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_DM_SUMME_SEL"
+        MasterDetailInfo1.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_DM_SUMME_SEL"
         RelationColumnInfo1.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo1.ParentKeyColumn = "ID"
         MasterDetailInfo1.KeyColumns.Add(RelationColumnInfo1)
-        MasterDetailInfo1.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
-        MasterDetailInfo2.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_DM_SEL"
+        MasterDetailInfo1.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo2.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_DM_SEL"
         RelationColumnInfo2.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo2.ParentKeyColumn = "ID"
         MasterDetailInfo2.KeyColumns.Add(RelationColumnInfo2)
-        MasterDetailInfo2.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
-        MasterDetailInfo3.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_SEL"
+        MasterDetailInfo2.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo3.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_SEL"
         RelationColumnInfo3.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo3.ParentKeyColumn = "ID"
         MasterDetailInfo3.KeyColumns.Add(RelationColumnInfo3)
-        MasterDetailInfo3.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
-        MasterDetailInfo4.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_STKL_SEL"
+        MasterDetailInfo3.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo4.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_STKL_SEL"
         RelationColumnInfo4.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo4.ParentKeyColumn = "ID"
         MasterDetailInfo4.KeyColumns.Add(RelationColumnInfo4)
-        MasterDetailInfo4.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
-        MasterDetailInfo5.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_STKL_SUMME_SEL"
+        MasterDetailInfo4.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo5.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_STKL_SUMME_SEL"
         RelationColumnInfo5.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo5.ParentKeyColumn = "ID"
         MasterDetailInfo5.KeyColumns.Add(RelationColumnInfo5)
-        MasterDetailInfo5.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
-        MasterDetailInfo6.DetailQueryName = "midetor_REP_STEH_PROTOKOLL_SUMME_SEL"
+        MasterDetailInfo5.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo6.DetailQueryName = "wfp_REP_STEH_PROTOKOLL_SUMME_SEL"
         RelationColumnInfo6.NestedKeyColumn = "ID_STEH_PROTOKOLL_KOPF"
         RelationColumnInfo6.ParentKeyColumn = "ID"
         MasterDetailInfo6.KeyColumns.Add(RelationColumnInfo6)
-        MasterDetailInfo6.MasterQueryName = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL"
+        MasterDetailInfo6.MasterQueryName = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL"
         Me.sdsReport.Relations.AddRange(New DevExpress.DataAccess.Sql.MasterDetailInfo() {MasterDetailInfo1, MasterDetailInfo2, MasterDetailInfo3, MasterDetailInfo4, MasterDetailInfo5, MasterDetailInfo6})
         Me.sdsReport.ResultSchemaSerializable = resources.GetString("sdsReport.ResultSchemaSerializable")
         '
         'drTotal
         '
         Me.drTotal.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Me.dbTotaldata, Me.gfTotal})
-        Me.drTotal.DataMember = "midetor_REP_STEH_PROTOKOLL_KOPF_SEL.midetor_REP_STEH_PROTOKOLL_KOPF_SELwfp_REP_STEH_PROTOKOLL_DM_SUMME_SEL"
+        Me.drTotal.DataMember = "wfp_REP_STEH_PROTOKOLL_KOPF_SEL.wfp_REP_STEH_PROTOKOLL_KOPF_SELwfp_REP_STEH_PROTOKOLL_DM_SUMME_SEL"
         Me.drTotal.DataSource = Me.sdsReport
         Me.drTotal.Level = 1
         Me.drTotal.Name = "drTotal"

@@ -395,7 +395,7 @@ Partial Public Class R_StehDM
         'XrTableCell354
         '
         Me.XrTableCell354.Borders = CType((DevExpress.XtraPrinting.BorderSide.Left Or DevExpress.XtraPrinting.BorderSide.Right), DevExpress.XtraPrinting.BorderSide)
-        Me.XrTableCell354.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[midetor_REP_STEH_PROTOKOLL_DM_SUMME_SEL].[TOTAL_AVG_DM]")})
+        Me.XrTableCell354.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[wfp_REP_STEH_PROTOKOLL_DM_SUMME_SEL].[TOTAL_AVG_DM]")})
         Me.XrTableCell354.Name = "XrTableCell354"
         Me.XrTableCell354.StylePriority.UseBorders = False
         XrSummary106.Running = DevExpress.XtraReports.UI.SummaryRunning.Page

@@ -497,11 +497,12 @@ WhEnd:
 	End Function
 
 	''' <summary>
-	''' Stamps the current user and the server time as the last change for every ID in the list.
+	''' Stamps the current user and the server time as the last change for every contract in the
+	''' IN list: IDs, or a subquery that selects them (the serial changes pass one).
 	''' </summary>
 	Public Shared Sub VERTRAG_KOPF_ANDERUNG(ByVal ID_VERTRAG_KOPF As String)
 		DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET ID_USERS_ANDERUNG = " & LanviVo.C_SharedData.ID_User & ",DATUM_ANDERUNG = GETDATE() " &
-		 " WHERE ID IN (" & IdList(ID_VERTRAG_KOPF) & ")")
+		 " WHERE ID IN (" & ID_VERTRAG_KOPF & ")")
 
 	End Sub
 	''' <summary>

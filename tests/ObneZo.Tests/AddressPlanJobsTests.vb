@@ -17,6 +17,19 @@ Public Class AddressPlanJobsTests
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the maps' entry assembly
     End Sub
 
+    ''' <summary>A timer, started, that takes the text of each print preview shown and closes it.</summary>
+    Friend Shared Function Previews(pPrinted As List(Of String)) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                               If p Is Nothing Then Exit Sub
+                               pPrinted.Add(String.Join(vbLf, p.Report.DocumentLines))
+                               p.Close()
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
     <Fact>
     Public Sub EmployeeOverview_TheNodeListsTheMonthsHours_AndItsReportPrintsThem()
         Dim today = Date.Today
@@ -32,15 +45,8 @@ Public Class AddressPlanJobsTests
                                        {DorlaVex.C_Data.ParBindDate("D", z.Item2)})
         Next
         ObtaTro.C_RepSharedData.SetConnectionString = _connStr
-        Dim listed As New List(Of String), printed As String = ""
-        Dim preview As New Timer With {.Interval = 200}
-        AddHandler preview.Tick, Sub()
-                                     Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
-                                     If p Is Nothing Then Exit Sub
-                                     preview.Stop()
-                                     printed = String.Join(vbLf, p.Report.DocumentLines)
-                                     p.Close()
-                                 End Sub
+        Dim listed As New List(Of String), printed As New List(Of String)
+        Dim preview As Timer = Nothing
         Try
             Dim failures = InMainWindow(Function(f)
                                             ImportJobsTests.FocusNode(f, "MITARBEIT_UBERSICHT")
@@ -49,16 +55,17 @@ Public Class AddressPlanJobsTests
                                                 listed.Add(gv.GetRowCellValue(i, "NAME").ToString & " " & CDec(gv.GetRowCellValue(i, "STUNDEN")).ToString("0.0", Globalization.CultureInfo.InvariantCulture))
                                             Next
                                             Dim items = CType(LogistikJobsTests.M(f, "pmDxReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item)
-                                            preview.Start()
+                                            preview = Previews(printed)
                                             items.First(Function(i) i.Name = "ARBEIT01").PerformClick()
                                             Return New List(Of String)
                                         End Function)
             Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Finally
-            preview.Dispose()
+            preview?.Dispose()
         End Try
         Assert.Equal({"Huber 9.5"}, listed)
-        Assert.True(printed.Contains("Huber") AndAlso printed.Contains(9.5D.ToString()) AndAlso Not printed.Contains("Maier"), printed)
+        Dim text = String.Join(vbLf, printed)
+        Assert.True(text.Contains("Huber") AndAlso text.Contains(9.5D.ToString()) AndAlso Not text.Contains("Maier"), text)
     End Sub
 
     <Fact>
@@ -93,6 +100,37 @@ Public Class AddressPlanJobsTests
         Dim shown = Messages()
         Assert.False(shown.Contains("FE-"), shown) ' (the main window's closing asks SI-GL-04)
         Assert.Equal({"AUFTRAGE 1", "ZEITERFASSUNG 1", "LEIST_FOERDER 1", "STEH 1", "HOLZLAGER_GRUPPE1 1", "LAGER_GRUPPE1 1", "EUDR 1"}, listed)
+    End Sub
+
+    <Fact>
+    Public Sub STEH_TheProtocolAndItsDiameterStages_PrintTheLinesParcelsCalamityAndUseKind()
+        For Each s In {"INSERT INTO T_STEH_WUCHSREGION (KURZ, LANG) VALUES (N'M', N'Mittelland')", "INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')",
+                       "INSERT INTO T_STEH_BHD_STUFEN (STUFE, BHD) VALUES (N'2', 24)", "INSERT INTO T_KALAMITAET (KURZ, LANG) VALUES (N'K', N'Käfer')",
+                       "INSERT INTO T_NA (KURZ, LANG) VALUES (N'ZN', N'Zwangsnutzung')", "INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL, ID_T_STEH_WUCHSREGION, KORR_FAKTOR) VALUES (N'S-1', 1, 1, 1)",
+                       "INSERT INTO STEH_PROTOKOLL (ID_STEH_PROTOKOLL_KOPF, ID_T_HOLZART, ID_T_STEH_BHD_STUFEN, STUCK, KUBATUR, ID_T_NA, ID_T_KALAMITAET, PARZELLE) VALUES (1, 1, 1, 10, 4.5, 1, 1, N'112')"}
+            DorlaVex.C_Data.ExecuteSQL(s)
+        Next
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim printed As New List(Of String)
+        Using preview = Previews(printed)
+            Dim failures = InMainWindow(Function(f)
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "STEH", 1, False)
+                                            Dim w = Application.OpenForms.OfType(Of Global.ObneZo.F_StehProtokol)().Single()
+                                            Try
+                                                For Each i In CType(LogistikJobsTests.M(w, "pmReport"), DevExpress.XtraBars.PopupMenu).ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Take(2)
+                                                    i.Item.PerformClick()
+                                                Next
+                                            Finally
+                                                w.Close()
+                                                w.Dispose()
+                                            End Try
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        End Using
+        Assert.Equal(2, printed.Count)
+        Assert.True({"Zwangsnutzung", "Käfer", "112", "Mittelland"}.All(Function(t) printed(0).Contains(t)), printed(0))
+        Assert.True(printed(1).Contains("FI") AndAlso printed(1).Contains("4,5"), printed(1))
     End Sub
 
     <Fact>

@@ -139,4 +139,28 @@ Public Class SalesJobsTests
         Assert.True(IO.File.Exists(IO.Path.Combine(_dir, "AN-0001.pdf")), shown)
     End Sub
 
+    <Fact>
+    Public Sub Offer_Preview_ShowsItsHeadWithTheDiscountAndNetPaymentLines()
+        Kunde()
+        Sql("INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, DATUM_RECH, NUMMER, BRUTTOPREIS, SKONTO1, SKONTOTAGE1, DATUM_SKONTO1, NETTOTAGE, DATUM_NETTO) VALUES (1, 1, 1, 1, '2026-03-02', N'AN-0007', 132, 2, 10, '2026-03-12', 30, '2026-04-01')",
+            "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'ANGEBOTFA_KUNDE', 1, 1)",
+            "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'ANGEBOTFA_KUNDE', 1, 1)")
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
+        Dim shown As New List(Of String)
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "ANGEBOTFA_KUNDE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Angebot)().Single()
+        Try
+            Using preview = AddressPlanJobsTests.Previews(shown)
+                LogistikJobsTests.Click(f, "bbiReportPreview")
+            End Using
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+        Dim printed = String.Join(vbLf, shown)
+        Assert.True(shown.Count = 1 AndAlso printed.Contains("AN-0007") AndAlso printed.Contains("Muster"), printed)
+        Assert.Contains(2D.ToString("n1") & "% Skonto bei Zahlung innerhalb 10 Tagen bis zum 12.03.2026", printed)
+        Assert.Contains("innerhalb 30 Tagen bis zum 01.04.2026", printed)
+    End Sub
+
 End Class

@@ -172,6 +172,38 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeRaisesThePriceByAPercentage()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        Dim failures As New List(Of Exception)
+        InContract(
+            Sub(f)
+                Dim dp = M(f, "docPreis")
+                Doc(dp, True)
+                Dim up = dp.MaximizedControl
+                Click(up, "bbiNeu")
+                M(up, "uctBezeichnung").Value = "Fichte Langholz"
+                M(up, "ucnPreis").Value = "80"
+                M(up, "uchMe").ValueID = "1"
+                M(up, "uchMe").Value = "fm"
+                M(up, "uctHolzart").Value = "FI"
+                Click(up, "bbiSpeichern")
+                M(up, "gvPreis").SelectRow(0)
+                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
+                    Sub(w)
+                        M(w, "ucnPreisProzentual").Value = "10"
+                        Click(w, "bbiSerienAnderung")
+                    End Sub, failures)
+                    Click(up, "bbiSerienAnderung")
+                End Using
+                Doc(dp, False)
+            End Sub)
+        If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
+        Assert.Contains("IN-GL-32", Messages())
+        Assert.Equal("Fichte Langholz|57|8|FI|88", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub HOLZVERTRAGE_Kopieren_CopiesTheContractWithItsLines_UnderTheNextNumber()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 0, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_VERTRAGNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'V-XXX', 1, 0)")

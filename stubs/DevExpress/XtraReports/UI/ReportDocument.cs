@@ -137,7 +137,13 @@ namespace DevExpress.XtraReports.UI
                 && !c.ExpressionBindings.Cast<ExpressionBinding>().Any(b => b.PropertyName == "Text") && !c.DataBindings.Cast<XRBinding>().Any(b => b.PropertyName == "Text"))
                 templates[c] = template = c.Text;
             if (template != null)
-                c.Text = EmbeddedRx.Replace(template, m => { var v = Field(m.Groups[1].Value, row, scope); return v != null ? Format(c.TextFormatString, v is DBNull ? "" : v) : m.Value; });
+                c.Text = EmbeddedRx.Replace(template, m =>
+                {
+                    // "[FIELD!format]" gives the field in that format ("[SKONTO1!n1]"), else in the label's.
+                    var parts = m.Groups[1].Value.Split(new[] { '!' }, 2);
+                    var v = Field(parts[0], row, scope);
+                    return v != null ? Format(parts.Length > 1 ? parts[1] : c.TextFormatString, v is DBNull ? "" : v) : m.Value;
+                });
             foreach (var b in c.DataBindings)
             {
                 var v = Lookup(row, b.DataMember);

@@ -5,8 +5,8 @@ using System.ComponentModel;
 using System.Drawing;
 namespace DevExpress.XtraReports.UI
 {
-    /// <summary>Keeps its RTF; Text is the plain text of it (read by the framework's RichTextBox).</summary>
-    public class XRRichText : XRControl, ISupportInitialize
+    /// <summary>Keeps its RTF; Text is the plain text of it (read by the framework's RichTextBox), with its embedded fields.</summary>
+    public class XRRichText : XRFieldEmbeddableControl, ISupportInitialize
     {
         private string rtf;
         public string Rtf
