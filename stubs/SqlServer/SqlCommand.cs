@@ -49,6 +49,19 @@ namespace Microsoft.Data.SqlClient
             var exec = Regex.Match(sql, @"^\s*EXEC(?:UTE)?\s+([\w.\[\]]+)\s+@\w+(\s*,\s*@\w+)*\s*;?\s*$", RegexOptions.IgnoreCase);
             if (CommandType == CommandType.Text && exec.Success) sql = ProcedureText(exec.Groups[1].Value);
             sql = TableFromProcedure(sql);
+            // DECLARE @v NVARCHAR(n) = expression EXEC sp_executesql @v, N'@a type, ...', @x, ...: the text that expression
+            // gives, run with the values of @x, ... under the names @a, ...
+            var dyn = Regex.Match(sql, @"^(?:\s*--[^\n]*\n)*\s*DECLARE\s+@(\w+)\s+N?VARCHAR\s*\(\s*(?:MAX|\d+)\s*\)\s*=\s*(.+?)\s+EXEC(?:UTE)?\s+sp_executesql\s+@\1\s*,\s*N?'([^']*)'((?:\s*,\s*@\w+)*)\s*;?\s*$", RegexOptions.IgnoreCase | RegexOptions.Singleline);
+            if (dyn.Success)
+                using (var text = new SqlCommand("SELECT " + dyn.Groups[2].Value, Connection, Transaction))
+                {
+                    foreach (SqlParameter p in _parameters) text.Parameters.Add((SqlParameter)p.Clone());
+                    var inner = Regex.Matches(dyn.Groups[3].Value, @"@(\w+)");
+                    var outer = Regex.Matches(dyn.Groups[4].Value, @"@(\w+)");
+                    var names = new System.Collections.Generic.Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+                    for (int i = 0; i < inner.Count && i < outer.Count; i++) names[inner[i].Groups[1].Value] = outer[i].Groups[1].Value;
+                    sql = Regex.Replace((string)text.ExecuteScalar(), @"@(\w+)", m => names.TryGetValue(m.Groups[1].Value, out string o) ? "@" + o : m.Value);
+                }
             sql = TSqlMerge.Rewrite(sql);
             sql = TSqlOrderBy.Rewrite(sql);
             sql = Regex.Replace(sql, @"\bAPP_NAME\s*\(\s*\)", "'" + Connection.ApplicationName.Replace("'", "''") + "'", RegexOptions.IgnoreCase);

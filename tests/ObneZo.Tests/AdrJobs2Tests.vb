@@ -140,6 +140,24 @@ Public Class AdrJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub AddressInfo_ListsCreatorAndDates()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, ID_T_NATIONEN, ID_USERS, DATUM) VALUES (N'1001', N'FI', N'Fichte', 1, 1, '2026-03-04 05:06:07')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        Dim shown As String = ""
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                Dim failed = WhenShown(Of CalneRio.F_DetailInfo)(Sub() Click(Tab(f, "xtpAdresse"), "bbiInfo"),
+                    Sub(w)
+                        Dim dt = CType(Field(Of DevExpress.XtraVerticalGrid.VGridControl)(w, "vgcDetail").DataSource, DataTable)
+                        shown = String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.Caption & "=" & dt.Rows(0)(c).ToString))
+                    End Sub)
+                Assert.True(failed = "", failed)
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("USER_KURZ=ADMIN|DATUM=04.03.2026 05:06:07|USER_AND_KURZ=|DATUM_ANDERUNG=", shown)
+    End Sub
+
+    <Fact>
     Public Sub NewAddress_ItsLastCategoryUnticked_IsRefused()
         Dim refused As String = ""
         Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Neu(m, "ADR_KUNDE", 0),

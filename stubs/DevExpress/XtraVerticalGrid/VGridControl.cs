@@ -65,7 +65,7 @@ namespace DevExpress.XtraVerticalGrid
                 Rows.Clear();
                 if (Table != null)
                     foreach (DataColumn c in Table.Columns)
-                        Rows.Add(new EditorRow("row" + c.ColumnName) { Properties = { FieldName = c.ColumnName, Caption = c.ColumnName, RowType = c.DataType } });
+                        Rows.Add(new EditorRow("row" + c.ColumnName) { Properties = { FieldName = c.ColumnName, Caption = c.Caption, RowType = c.DataType } });
                 FocusedRecord = 0;
                 RefreshView();
             }
