@@ -5,8 +5,6 @@
 Public Class ucHolz_info
     Inherits ucHolz_edit
 
-    Public Property Caption As String
-
     Public Overloads Sub Run(pIdRechKopf As Integer, pReadOnly As Boolean)
         MyBase.Run(pIdRechKopf, pReadOnly, False)
     End Sub

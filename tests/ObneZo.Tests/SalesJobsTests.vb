@@ -31,20 +31,66 @@ Public Class SalesJobsTests
     ''' <summary>The tile pTile of the wizard's page clicked, then Next.</summary>
     Private Shared Sub TileNext(w As Global.ObneZo.F_VermWizzard, pTile As Integer)
         CType(LogistikJobsTests.M(w.CurrentControl, "tg"), DevExpress.XtraEditors.TileGroup).Items(pTile).PerformItemClick()
+        NextClick(w)
+    End Sub
+
+    Private Shared Sub NextClick(w As Global.ObneZo.F_VermWizzard)
         CType(LogistikJobsTests.M(LogistikJobsTests.M(w, "nbNext"), "Button"), Button).PerformClick()
     End Sub
 
+    ''' <summary>The master rows a header and a goods line ask for: currency and business case (each the standard one),
+    ''' payment type UEB, unit Stk.</summary>
+    Private Shared Sub Stamm()
+        Sql("INSERT INTO T_WAEHRUNG (KURZ, LANG, STANDART, LDNR) VALUES (N'EUR', N'Euro', 1, 1)",
+            "INSERT INTO T_GESCHAEFTSFALL (KURZ, LANG, STANDART, LDNR) VALUES (N'HANDEL', N'Handel', 1, 1)",
+            "INSERT INTO T_ZAHLART (KURZ, LANG, FUR_AUSGANGSRECHNUNG, LDNR) VALUES (N'UEB', N'Überweisung', 1, 1)",
+            "INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
+    End Sub
+
+    ''' <summary>On the header page the payment type typed.</summary>
+    Private Shared Sub Zahlart(w As Global.ObneZo.F_VermWizzard)
+        Assert.IsType(Of Global.ObneZo.ucKopf_edit)(w.CurrentControl)
+        Dim z = LogistikJobsTests.M(w.CurrentControl, "uchZahlart")
+        z.Value = "UEB"
+        z.ValueCheck()
+    End Sub
+
+    ''' <summary>On the header page the payment type typed, Next; in the goods dialog one line typed (500 net at 10 %),
+    ''' saved, Weiter; the article columns kept as offered.</summary>
+    Private Shared Sub HeaderAndGoods(w As Global.ObneZo.F_VermWizzard, pFailures As List(Of Exception))
+        Zahlart(w)
+        Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), pFailures),
+              tg = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                  Sub(g)
+                      LogistikJobsTests.M(g, "bciWarenkatalog").Checked = False
+                      LogistikJobsTests.Click(g, "bbiNeu")
+                      LogistikJobsTests.M(g, "uctBezeichnung").Value = "Anzahlung"
+                      LogistikJobsTests.M(g, "ucnMenge").Value = "1"
+                      LogistikJobsTests.M(g, "ucnEinhpreisNetto").Value = "500"
+                      LogistikJobsTests.M(g, "uchMwst").ValueID = "1"
+                      LogistikJobsTests.M(g, "uchEinheit").ValueID = "1"
+                      LogistikJobsTests.Click(g, "bbiSpeichern")
+                      LogistikJobsTests.Click(g, "bbiWeiter")
+                  End Sub, pFailures)
+            NextClick(w)
+        End Using
+    End Sub
+
     ''' <summary>The invoice node's Neu; pSteps on the wizard once shown. What fails is thrown with the messages shown.</summary>
-    Private Sub InWizard(pSteps As Action(Of Global.ObneZo.F_VermWizzard))
+    Private Sub InWizard(pSteps As Action(Of Global.ObneZo.F_VermWizzard, List(Of Exception)))
         Dim failures As New List(Of Exception)
         ' A step that fails asks whether to give the invoice up: Yes, the wizard closes.
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
         Try
-            Using tm = LogistikJobs2Tests.OnDialog(pSteps, failures)
+            Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_VermWizzard)(Sub(w) pSteps(w, failures), failures)
                 Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "RECHFA_KUNDE", 0)
             End Using
         Finally
             Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+            ' The saved invoice's window, as the node opens it after the wizard.
+            For Each r In Application.OpenForms.OfType(Of Global.ObneZo.F_Rech)().ToList()
+                r.Dispose()
+            Next
         End Try
         If failures.Count > 0 Then Throw New Exception("in the wizard; messages: " & Messages(), failures(0))
     End Sub
@@ -59,25 +105,74 @@ Public Class SalesJobsTests
         ' The first tile ("from an offer"), Next: the released offers of the category listed, A-1 picked.
         Dim pick = PlanJobsTests.GridHelpFirstRowPicker()
         pick.Start()
-        InWizard(Sub(w) TileNext(w, 0))
+        InWizard(Sub(w, f) TileNext(w, 0))
         pick.Dispose()
         Assert.Equal("1|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ANGEBOT_KOPF_AUS, ID_ADR_KU, ID_T_KAT_ADRESS FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("Wertastung|120", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(PREIS AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
-    Public Sub NewInvoice_DownPayment_CustomerChosen_TheHeaderPageShown()
+    Public Sub NewInvoice_DownPayment_CustomerHeaderAndGoods_SavedWithItsTax()
         Kunde()
-        Dim shown As String = ""
-        ' The down payment's tile, Next: the customer found in the address search, then the header's page with its
-        ' fiscal representative read from the invoice's contract (none here).
+        Stamm()
+        ' The down payment's tile, Next: the customer found in the address search; the header's page, its goods and
+        ' columns; the wizard finishes.
         Using ta = HabJobs2Tests.AddressChosen("Muster")
-            InWizard(Sub(w)
+            InWizard(Sub(w, f)
                          TileNext(w, 4)
-                         shown = w.CurrentControl.GetType().Name & "|" & String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray)
+                         HeaderAndGoods(w, f)
                      End Sub)
         End Using
-        Assert.Equal("ucKopf_edit|1|True", shown)
+        Assert.Equal("1|True|1|1|1|500|550", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG, ID_T_ZAHLART, ID_T_WAEHRUNG, ID_T_GESCHAEFTSFALL, CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Anzahlung|500", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub NewInvoice_Articles_CustomerHeaderAndGoods_Saved()
+        Kunde()
+        Stamm()
+        ' The articles' tile, then the goods' tile, the customer found in the address search; the header, goods, columns.
+        Using ta = HabJobs2Tests.AddressChosen("Muster")
+            InWizard(Sub(w, f)
+                         TileNext(w, 2)
+                         TileNext(w, 0)
+                         HeaderAndGoods(w, f)
+                     End Sub)
+        End Using
+        Assert.Equal("1|False|500|550", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG, CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesCustomerAndPrice()
+        Kunde()
+        Stamm()
+        Sql("UPDATE T_KAT_ADRESS SET IST_KALK_AUSSCHLIESSEN = 0, IST_LEER_HABART = 1",
+            "INSERT INTO T_ME (KURZ, LANG, FM, HOLZ) VALUES (N'fm', N'Festmeter', 1, 1)",
+            "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+            "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+            "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 2, 3, 10, 10)",
+            "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 1, 2, 80)",
+            "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)")
+        ' The timber tile, then "from the timber": the list's entry added in the selection, its sale names the customer;
+        ' the header's page, then the timber page saved.
+        InWizard(Sub(w, f)
+                     TileNext(w, 1)
+                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                         Sub(z)
+                             Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                             tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                             LogistikJobsTests.Click(z, "bbiEinfugenAlles")
+                             LogistikJobsTests.Click(z, "bbiWeiter")
+                         End Sub, f)
+                         TileNext(w, 1)
+                     End Using
+                     Zahlart(w)
+                     NextClick(w)
+                     Assert.IsType(Of Global.ObneZo.ucHolz_edit)(w.CurrentControl)
+                     NextClick(w)
+                 End Sub)
+        Assert.Equal("1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
