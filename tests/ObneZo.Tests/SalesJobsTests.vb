@@ -143,21 +143,33 @@ Public Class SalesJobsTests
     End Sub
 
     <Fact>
-    Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesCustomerAndPrice()
+    Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesSmallCustomerAndPrice()
         Kunde()
         Stamm()
         Sql("UPDATE T_KAT_ADRESS SET IST_KALK_AUSSCHLIESSEN = 0, IST_LEER_HABART = 1",
+            "UPDATE ADR SET IST_KLEINMENGEN = 1",
+            "INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, LDNR) VALUES (N'A', N'Österreich', 1)",
             "INSERT INTO T_ME (KURZ, LANG, FM, HOLZ) VALUES (N'fm', N'Festmeter', 1, 1)",
             "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
             "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
             "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 2, 3, 10, 10)",
             "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 1, 2, 80)",
             "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)")
-        ' The timber tile, then "from the timber": the list's entry added in the selection, its sale names the customer;
-        ' the header's page, then the timber page saved.
+        ' The timber tile, then "from the timber": the list's entry added in the selection, its sale names the customer, a
+        ' small-quantity one, whose small customer is typed; the header's page, then the timber page saved.
         InWizard(Sub(w, f)
                      TileNext(w, 1)
-                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                     Using tk = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_KleinKunde_Auswahl)(
+                         Sub(d)
+                             Dim k = LogistikJobsTests.M(d, "ucKK")
+                             LogistikJobsTests.M(k, "uctPLZ").Value = "4020"
+                             LogistikJobsTests.M(k, "uctORT").Value = "Linz"
+                             Dim n = LogistikJobsTests.M(k, "uchNationen")
+                             n.Value = "A"
+                             n.ValueCheck()
+                             LogistikJobsTests.Click(d, "bbiWeiter")
+                         End Sub, f),
+                           tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
                          Sub(z)
                              Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
                              tl.FocusedNode = tl.Nodes(0).Nodes(0)
@@ -171,7 +183,8 @@ Public Class SalesJobsTests
                      Assert.IsType(Of Global.ObneZo.ucHolz_edit)(w.CurrentControl)
                      NextClick(w)
                  End Sub)
-        Assert.Equal("1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, ID_KLEINKUNDE_VERM, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Muster|Linz", String.Join("|", DorlaVex.C_Data.Table("SELECT NAME, ORT FROM KLEINKUNDE_VERM").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
