@@ -69,12 +69,17 @@ Public Module ucControls
     End Sub
 
     ''' <summary>
-    ''' Lays out the editor of a control with a hidden caption and fits the height to its visible children.
+    ''' Lays out the editor of a control with a hidden caption or a caption on top and fits the height to its visible children.
     ''' </summary>
     Public Sub SetSizeValue(ByVal pControl As Control)
-        ' A control whose caption is hidden shows its editor alone, over the control's width.
-        Dim ed As Control = pControl.Controls("txtValue")
+        ' A control whose caption is hidden shows its editor alone, over the control's width;
+        ' a caption on top spans the width, with the editor below it.
+        Dim ed As Control = pControl.Controls("txtValue"), lb As Control = pControl.Controls("lbHeader")
         If ed IsNot Nothing AndAlso Not CallByName(pControl, "ValueCaptionVisible", CallType.Get) Then ed.SetBounds(0, 0, pControl.Width, ed.Height)
+        If ed IsNot Nothing AndAlso lb IsNot Nothing AndAlso CallByName(pControl, "ValueCaptionOnTop", CallType.Get) Then
+            lb.SetBounds(0, 0, pControl.Width, lb.Height)
+            ed.SetBounds(0, lb.Height, pControl.Width, ed.Height)
+        End If
         Dim h As Integer = 0
         For Each c As Control In pControl.Controls
             If c.Visible Then h = Math.Max(h, c.Bottom)

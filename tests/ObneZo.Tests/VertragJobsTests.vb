@@ -173,7 +173,7 @@ Public Class VertragJobsTests
 
     <Fact>
     Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeRaisesThePriceByAPercentage()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'fm', N'Festmeter')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
         Dim failures As New List(Of Exception)
         InContract(
@@ -183,15 +183,14 @@ Public Class VertragJobsTests
                 Dim up = dp.MaximizedControl
                 Click(up, "bbiNeu")
                 M(up, "uctBezeichnung").Value = "Fichte Langholz"
-                M(up, "ucnPreis").Value = "80"
-                M(up, "uchMe").ValueID = "1"
-                M(up, "uchMe").Value = "fm"
+                Key(M(up, "ucnPreis"), "80")
+                Key(M(up, "uchMe"), "fm")
                 M(up, "uctHolzart").Value = "FI"
                 Click(up, "bbiSpeichern")
                 M(up, "gvPreis").SelectRow(0)
                 Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
                     Sub(w)
-                        M(w, "ucnPreisProzentual").Value = "10"
+                        Key(M(w, "ucnPreisProzentual"), "10")
                         Click(w, "bbiSerienAnderung")
                     End Sub, failures)
                     Click(up, "bbiSerienAnderung")
@@ -201,6 +200,13 @@ Public Class VertragJobsTests
         If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
         Assert.Contains("IN-GL-32", Messages())
         Assert.Equal("Fichte Langholz|57|8|FI|88", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    ''' <summary>Keys pText into the value box of a field, which a user sees only where it lies within the field.</summary>
+    Private Shared Sub Key(pField As Control, pText As String)
+        Dim box = CType(M(pField, "txtValue"), Control)
+        Assert.True(pField.ClientRectangle.Contains(box.Bounds), pField.Name & ": value box " & box.Bounds.ToString & " out of sight")
+        HabJobsTests.Type(pField, pText)
     End Sub
 
     <Fact>
