@@ -55,10 +55,14 @@ Public Class SalesJobsTests
         z.ValueCheck()
     End Sub
 
-    ''' <summary>On the header page the payment type typed, Next; in the goods dialog one line typed (500 net at 10 %),
-    ''' saved, Weiter; the article columns kept as offered.</summary>
+    ''' <summary>On the header page the payment type typed, then Goods.</summary>
     Private Shared Sub HeaderAndGoods(w As Global.ObneZo.F_VermWizzard, pFailures As List(Of Exception))
         Zahlart(w)
+        Goods(w, pFailures)
+    End Sub
+
+    ''' <summary>Next; in the goods dialog one line typed (500 net at 10 %), saved, Weiter; the article columns kept as offered.</summary>
+    Private Shared Sub Goods(w As Global.ObneZo.F_VermWizzard, pFailures As List(Of Exception))
         Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), pFailures),
               tg = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
                   Sub(g)
@@ -144,6 +148,24 @@ Public Class SalesJobsTests
 
     <Fact>
     Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesSmallCustomerAndPrice()
+        TimberTile(1, Sub(w, f) NextClick(w))
+        Assert.Equal("1|1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, ID_KLEINKUNDE_VERM, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Muster|Linz", String.Join("|", DorlaVex.C_Data.Table("SELECT NAME, ORT FROM KLEINKUNDE_VERM").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub NewInvoice_TimberAndArticles_TheListsEntryThenAGoodsLine_Saved()
+        TimberTile(3, Sub(w, f) Goods(w, f))
+        Assert.Equal("1|1300", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Anzahlung|500", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    ''' <summary>The timber tile (1) or the timber-and-articles tile (3), then "from the timber": the list's entry added in
+    ''' the selection, its sale names the customer, a small-quantity one, whose small customer is typed; the header's page,
+    ''' then on the timber page pTimberPage.</summary>
+    Private Sub TimberTile(pTile As Integer, pTimberPage As Action(Of Global.ObneZo.F_VermWizzard, List(Of Exception)))
         Kunde()
         Stamm()
         Sql("UPDATE T_KAT_ADRESS SET IST_KALK_AUSSCHLIESSEN = 0, IST_LEER_HABART = 1",
@@ -155,10 +177,8 @@ Public Class SalesJobsTests
             "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 2, 3, 10, 10)",
             "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 1, 2, 80)",
             "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)")
-        ' The timber tile, then "from the timber": the list's entry added in the selection, its sale names the customer, a
-        ' small-quantity one, whose small customer is typed; the header's page, then the timber page saved.
         InWizard(Sub(w, f)
-                     TileNext(w, 1)
+                     TileNext(w, pTile)
                      Using tk = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_KleinKunde_Auswahl)(
                          Sub(d)
                              Dim k = LogistikJobsTests.M(d, "ucKK")
@@ -181,11 +201,8 @@ Public Class SalesJobsTests
                      Zahlart(w)
                      NextClick(w)
                      Assert.IsType(Of Global.ObneZo.ucHolz_edit)(w.CurrentControl)
-                     NextClick(w)
+                     pTimberPage(w, f)
                  End Sub)
-        Assert.Equal("1|1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, ID_KLEINKUNDE_VERM, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
-        Assert.Equal("Muster|Linz", String.Join("|", DorlaVex.C_Data.Table("SELECT NAME, ORT FROM KLEINKUNDE_VERM").Rows.Cast(Of DataRow).Single().ItemArray))
-        Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
