@@ -14,7 +14,6 @@ namespace DevExpress.XtraEditors.Repository
         public event ButtonPressedEventHandler ButtonClick;
         /// <summary>Raised when a button is pressed, before ButtonClick.</summary>
         public event ButtonPressedEventHandler ButtonPressed;
-        /// <summary>Raises ButtonPressed and ButtonClick for one of the buttons (what a click on it does).</summary>
         /// <summary>A button editor with these buttons; a click of one is a click of these settings' button.</summary>
         public override BaseEdit CreateEditor()
         {
@@ -25,6 +24,7 @@ namespace DevExpress.XtraEditors.Repository
             e.ButtonClick += (s, a) => RaiseButtonClick(s, a.Button);
             return e;
         }
+        /// <summary>Raises ButtonPressed and ButtonClick for one of the buttons (what a click on it does).</summary>
         public void RaiseButtonClick(object sender, EditorButton button) { ButtonPressed?.Invoke(sender, new ButtonPressedEventArgs(button)); ButtonClick?.Invoke(sender, new ButtonPressedEventArgs(button)); }
     }
 }
