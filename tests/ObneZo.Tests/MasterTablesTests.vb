@@ -118,6 +118,20 @@ Public Class MasterTablesTests
     End Sub
 
     <Fact>
+    Public Sub AdditionalText_SavedWithItsLongTextAndSlot()
+        InTable(Of CalneRio.F_A_T_ZUSTEXTE)("TABELLE", 58, ' the additional texts that invoices, offers and notices offer
+                Sub(d)
+                    Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                    AdrJobs3Tests.Click(d, "bbiNeu")
+                    m("uctKurz").Value = "HINW"
+                    m("uctLang").Value = "Hinweis"
+                    m("uccFurZustext1").ValueChecked = True
+                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                End Sub)
+        Assert.Equal({"HINW Hinweis True"}, DorlaVex.C_Data.Table("SELECT KURZ, LANG, FUR_ZUSTEXT_1 FROM T_ZUSTEXTE").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub OwnFormTable_LastRowDeletedWithLoschen_TheRowBeforeIsFocused()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (NUMMER, KURZ, LANG) VALUES ('1', 'FI', 'Fichte'), ('2', 'KI', 'Kiefer')")
         Dim focused As String = ""
