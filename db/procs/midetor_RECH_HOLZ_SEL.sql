@@ -1,5 +1,5 @@
 -- midetor_RECH_HOLZ_SEL @pID_RECH_KOPF: the invoice's timber price lines as ucHolz_edit shows them: the twelve grouping
--- columns, quantity, unit and tax code by their short names, unit price and price.
+-- columns, quantity, unit and tax code by their short names, unit price and price; subtotal and total rows are no price lines.
 SELECT RECH_HOLZ.ID, RECH_HOLZ.ID_RECH_HOLZ_ABSCHLAG, RECH_HOLZ.COL1, RECH_HOLZ.COL2, RECH_HOLZ.COL3, RECH_HOLZ.COL4,
        RECH_HOLZ.COL5, RECH_HOLZ.COL6, RECH_HOLZ.COL7, RECH_HOLZ.COL8, RECH_HOLZ.COL9, RECH_HOLZ.COL10, RECH_HOLZ.COL11,
        RECH_HOLZ.COL12, RECH_HOLZ.MENGE, T_ME.KURZ AS ME, T_MWST.KURZ AS MWST, RECH_HOLZ.PREIS_EINH, RECH_HOLZ.PREIS,
@@ -7,5 +7,5 @@ SELECT RECH_HOLZ.ID, RECH_HOLZ.ID_RECH_HOLZ_ABSCHLAG, RECH_HOLZ.COL1, RECH_HOLZ.
 FROM RECH_HOLZ
 LEFT JOIN T_ME ON T_ME.ID = RECH_HOLZ.ID_T_ME
 LEFT JOIN T_MWST ON T_MWST.ID = RECH_HOLZ.ID_T_MWST
-WHERE RECH_HOLZ.ID_RECH_KOPF = @pID_RECH_KOPF
+WHERE RECH_HOLZ.ID_RECH_KOPF = @pID_RECH_KOPF AND RECH_HOLZ.SUBTOTAL = 0
 ORDER BY RECH_HOLZ.ID

@@ -149,6 +149,7 @@ Public Class SalesJobsTests
     <Fact>
     Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesSmallCustomerAndPrice()
         TimberTile(1, Sub(w, f) NextClick(w))
+        Assert.DoesNotContain("SI-RE-08", Messages()) ' the list's entry has its price: the save asks nothing
         Assert.Equal("1|1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, ID_KLEINKUNDE_VERM, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("Muster|Linz", String.Join("|", DorlaVex.C_Data.Table("SELECT NAME, ORT FROM KLEINKUNDE_VERM").Rows.Cast(Of DataRow).Single().ItemArray))
         Assert.Equal("1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_HAB FROM RECH_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
