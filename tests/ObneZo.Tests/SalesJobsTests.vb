@@ -144,6 +144,7 @@ Public Class SalesJobsTests
                      End Sub)
         End Using
         Assert.Equal("1|False|500|550", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, IST_ABSCHLAGSZAHLUNG, CAST(NETTOPREIS AS FLOAT), CAST(BRUTTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Anzahlung", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG FROM RECH_WAREN").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>

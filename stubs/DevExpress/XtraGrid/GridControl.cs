@@ -194,10 +194,11 @@ namespace DevExpress.XtraGrid
                 bool focused = row == view.FocusedRowHandle;
                 if (focused) g.FillRectangle(SystemBrushes.Highlight, 0, y, x, RowHeight);
                 int cx = 0;
+                var rowStyle = (view as GridView)?.RaiseRowStyle(row);
                 foreach (var c in cols)
                 {
                     var r = new Rectangle(cx, y, c.Width, RowHeight);
-                    var style = (view as GridView)?.RaiseRowCellStyle(row, c);
+                    var style = (view as GridView)?.RaiseRowCellStyle(row, c, rowStyle);
                     if (!focused && style != null && !style.BackColor.IsEmpty) using (var b = new SolidBrush(style.BackColor)) g.FillRectangle(b, r);
                     var check = CheckItem(view, row, c);
                     if (check != null)
@@ -210,7 +211,8 @@ namespace DevExpress.XtraGrid
                     string text = view.GetRowCellDisplayText(row, c);
                     var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis |
                         (c.AppearanceCell.TextOptions.HAlignment == DevExpress.Utils.HorzAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left);
-                    TextRenderer.DrawText(g, text, Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
+                    using (var font = style == null || style.FontStyleDelta == FontStyle.Regular ? null : new Font(Font, Font.Style | style.FontStyleDelta))
+                        TextRenderer.DrawText(g, text, font ?? Font, r, focused ? SystemColors.HighlightText : style != null && !style.ForeColor.IsEmpty ? style.ForeColor : ForeColor, flags);
                     if (c.ShowButtonMode == ShowButtonModeEnum.ShowAlways && c.ColumnEdit is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit buttons)
                         foreach (var b in DevExpress.XtraEditors.ViewInfo.ButtonEditViewInfo.ButtonBounds(buttons, r.Size)) ControlPaint.DrawButton(g, r.X + b.X, r.Y, b.Width, b.Height, ButtonState.Normal);
                     cx += c.Width;

@@ -132,8 +132,10 @@ namespace DevExpress.XtraGrid.Views.Grid
         public event EventHandler EndSorting;
         public event RowStyleEventHandler RowStyle;
         public event EventHandler<RowCellStyleEventArgs> RowCellStyle;
-        /// <summary>The appearance of a data cell as RowCellStyle handlers set it, before the grid draws the cell.</summary>
-        internal DevExpress.Utils.AppearanceObject RaiseRowCellStyle(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column) { var e = new RowCellStyleEventArgs(rowHandle, column, GetRowCellValue(rowHandle, column)); RowCellStyle?.Invoke(this, e); return e.Appearance; }
+        /// <summary>The appearance of a data row as RowStyle handlers set it, before the grid draws the row.</summary>
+        internal DevExpress.Utils.AppearanceObject RaiseRowStyle(int rowHandle) { var e = new RowStyleEventArgs(rowHandle); RowStyle?.Invoke(this, e); return e.Appearance; }
+        /// <summary>The appearance of a data cell: its row's, as RowCellStyle handlers change it, before the grid draws the cell.</summary>
+        internal DevExpress.Utils.AppearanceObject RaiseRowCellStyle(int rowHandle, DevExpress.XtraGrid.Columns.GridColumn column, DevExpress.Utils.AppearanceObject rowStyle) { var e = new RowCellStyleEventArgs(rowHandle, column, GetRowCellValue(rowHandle, column)); e.Appearance.Assign(rowStyle); RowCellStyle?.Invoke(this, e); return e.Appearance; }
         public event EventHandler<DevExpress.Data.CustomSummaryEventArgs> CustomSummaryCalculate;
         public event EventHandler<DevExpress.XtraGrid.Views.Base.RowFilterEventArgs> CustomRowFilter;
         public event RowCellCustomDrawEventHandler CustomDrawCell;
