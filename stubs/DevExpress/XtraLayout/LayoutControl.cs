@@ -11,6 +11,7 @@ namespace DevExpress.XtraLayout
     {
         public OptionsFocus OptionsFocus { get; } = new OptionsFocus();
         private LayoutControlGroup root;
+        private bool added; // a root made by AddItem spans the control: its items the whole width, the last one down to the bottom
         public bool AllowCustomization { get; set; } = true;
         public LayoutOptionsCustomizationForm OptionsCustomizationForm { get; } = new LayoutOptionsCustomizationForm();
         public LayoutOptionsView OptionsView { get; } = new LayoutOptionsView();
@@ -18,6 +19,9 @@ namespace DevExpress.XtraLayout
         protected override void OnLayout(LayoutEventArgs e)
         {
             base.OnLayout(e);
+            if (added)
+                foreach (BaseLayoutItem i in root.Items)
+                    i.Size = new Size(ClientSize.Width, i == root.Items[root.Items.Count - 1] ? Math.Max(0, ClientSize.Height - i.Location.Y) : i.Size.Height);
             if (root != null) Place(root, Point.Empty);
         }
         private static void Place(LayoutControlGroup group, Point origin)
@@ -41,7 +45,7 @@ namespace DevExpress.XtraLayout
         /// <summary>Adds a control with its caption as an item of the root group, below the items already there.</summary>
         public LayoutControlItem AddItem(string text, Control control)
         {
-            if (root == null) root = new LayoutControlGroup();
+            if (root == null) { root = new LayoutControlGroup(); added = true; }
             int y = 0;
             foreach (BaseLayoutItem i in root.Items) y = Math.Max(y, i.Location.Y + i.Size.Height);
             var item = new LayoutControlItem { Text = text, Control = control, Location = new Point(0, y), Size = new Size(ClientSize.Width, control.Height) };
