@@ -12,7 +12,9 @@ namespace Microsoft.Data.SqlClient
         /// [WITH cte AS (SELECT ... FROM table [alias] [WHERE filter])] MERGE [INTO] target [AS] t USING (source) [AS] s ON cond
         /// WHEN NOT MATCHED [BY TARGET] THEN INSERT (...) VALUES (...) / WHEN MATCHED THEN UPDATE SET ... /
         /// WHEN NOT MATCHED BY SOURCE THEN DELETE: first the target's rows that no source row meets are deleted, then the
-        /// met rows updated, then the source rows that meet none inserted. Any other text is returned as it is.
+        /// met rows updated, then the source rows that meet none inserted. An insert alone may end in OUTPUT inserted.col,
+        /// s.col: the source rows kept in a table of their own, inserted in their order, then read beside the rows they made.
+        /// Any other text is returned as it is.
         /// </summary>
         internal static string Rewrite(string sql)
         {
@@ -58,9 +60,11 @@ namespace Microsoft.Data.SqlClient
             }
             foreach (var a in aliases)
                 on = Regex.Replace(on, $@"\b{t}\s*\.\s*{a.Key}\b", $"{t}.{a.Value}", I);
-            string insert = null, update = null;
+            string insert = null, update = null, cols = null, vals = null, when = m.Groups[3].Value;
             bool delete = false;
-            foreach (string clause in Regex.Split(m.Groups[3].Value, @"\bWHEN\s+(?=(?:NOT\s+)?MATCHED\b)", I))
+            var o = Regex.Match(when, @"\s+OUTPUT\s+(.*?)\s*;?\s*$", I);
+            if (o.Success) when = when.Substring(0, o.Index);
+            foreach (string clause in Regex.Split(when, @"\bWHEN\s+(?=(?:NOT\s+)?MATCHED\b)", I))
             {
                 string w = clause.Trim().TrimEnd(';').Trim();
                 if (w == "") continue;
@@ -68,7 +72,7 @@ namespace Microsoft.Data.SqlClient
                 foreach (var a in aliases)
                     w = Regex.Replace(w, $@"\b{t}\s*\.\s*{a.Key}\b", $"{t}.{a.Value}", I);
                 if ((x = Regex.Match(w, @"^NOT\s+MATCHED(?:\s+BY\s+TARGET)?\s+THEN\s+INSERT\s*\((.*?)\)\s*VALUES\s*\((.*)\)$", I)).Success)
-                    insert = $"INSERT INTO {table} ({Regex.Replace(x.Groups[1].Value, @"\w+", n => aliases.TryGetValue(n.Value, out string col) ? col : n.Value)}) SELECT {x.Groups[2].Value} FROM ({src}) AS {s} "
+                    insert = $"INSERT INTO {table} ({cols = Regex.Replace(x.Groups[1].Value, @"\w+", n => aliases.TryGetValue(n.Value, out string col) ? col : n.Value)}) SELECT {vals = x.Groups[2].Value} FROM ({src}) AS {s} "
                            + $"WHERE NOT EXISTS (SELECT 1 FROM {table} AS {t} WHERE ({on}){scope});";
                 else if ((x = Regex.Match(w, @"^MATCHED\s+THEN\s+UPDATE\s+SET\s+(.*)$", I)).Success)
                     update = $"UPDATE {table} AS {t} SET {Regex.Replace(x.Groups[1].Value, @"(^|,)\s*" + t + @"\s*\.\s*", "$1 ", I)} "
@@ -77,6 +81,11 @@ namespace Microsoft.Data.SqlClient
                     delete = true;
                 else return sql;
             }
+            if (o.Success)
+                return insert == null || update != null || delete ? sql
+                    : $"DROP TABLE IF EXISTS temp.merge_source; CREATE TEMP TABLE merge_source AS SELECT * FROM ({src}) AS {s} WHERE NOT EXISTS (SELECT 1 FROM {table} AS {t} WHERE ({on}){scope}); "
+                      + $"INSERT INTO {table} ({cols}) SELECT {vals} FROM merge_source AS {s} ORDER BY {s}.rowid; "
+                      + $"SELECT {o.Groups[1].Value} FROM merge_source AS {s} INNER JOIN {table} AS inserted ON inserted.rowid = last_insert_rowid() - changes() + {s}.rowid;";
             var parts = new List<string>();
             if (delete) parts.Add($"DELETE FROM {table} AS {t} WHERE NOT EXISTS (SELECT 1 FROM ({src}) AS {s} WHERE {on}){scope};");
             if (update != null) parts.Add(update);

@@ -147,6 +147,35 @@ Public Class SalesJobsTests
     End Sub
 
     <Fact>
+    Public Sub NewInvoice_FromADeliveryNote_ItsCustomerAndItsGoodsLine_Saved()
+        Kunde()
+        Stamm()
+        Sql("INSERT INTO WARENKATALOG (NUMMER, BEZEICHNUNG) VALUES (N'W1', N'Brennholz')",
+            "INSERT INTO LIEFERSCHEIN (NUMMER, IST_VORLAGE, ID_ACL_ORG) VALUES (N'LS-1', 0, 1)",
+            "INSERT INTO LIEFERSCHEIN_WAREN (ID_LIEFERSCHEIN, BEZEICHNUNG, MENGE, ID_T_ME, ID_WARENKATALOG_NUR_INFO, VERRECHENBAR, ID_ADR) VALUES (1, N'Brennholz', 4, 1, 1, 1, 1)")
+        ' The articles' tile, "from delivery note", its start tile; the note's billable line added, the customer taken from it.
+        InWizard(Sub(w, f)
+                     TileNext(w, 2)
+                     TileNext(w, 1)
+                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                         Sub(z)
+                             Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                             tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                             LogistikJobsTests.Click(z, "bbiEinfugenAlles")
+                             LogistikJobsTests.Click(z, "bbiWeiter")
+                         End Sub, f)
+                         TileNext(w, 1)
+                     End Using
+                     Zahlart(w)
+                     Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
+                         NextClick(w)
+                     End Using
+                 End Sub)
+        Assert.Equal("1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, (SELECT ID_RECH_WAREN FROM LIEFERSCHEIN_WAREN) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Brennholz|4", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(MENGE AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesSmallCustomerAndPrice()
         TimberTile(1, Sub(w, f) NextClick(w))
         Assert.Equal("1|1|800", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, ID_KLEINKUNDE_VERM, CAST(NETTOPREIS AS FLOAT) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
