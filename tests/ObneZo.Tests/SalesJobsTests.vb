@@ -218,6 +218,7 @@ Public Class SalesJobsTests
             LogistikJobsTests.M(f, "ucnRechnungsBetrag").Value = "80"
             LogistikJobsTests.M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
             LogistikJobsTests.Click(f, "bbiSpeichern")
+            Assert.Equal("80,00", LogistikJobsTests.M(f, "ucnRechnungsBetrag").Value) ' the amount as the saved header reads it back
             CType(LogistikJobsTests.M(f, "xtcMain"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(LogistikJobsTests.M(f, "xtpKLR"), DevExpress.XtraTab.XtraTabPage)
             LogistikJobsTests.Click(f, "bbiNeu")
             LogistikJobsTests.M(f, "uchAuftrag_Kopf").ValueID = "1"
