@@ -8,6 +8,8 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemDateEdit : RepositoryItemPopupBase
     {
+        /// <summary>A custom date mask ("dd.MM.yyyy") takes no more typed characters than it has.</summary>
+        public RepositoryItemDateEdit() { MaskSettings.Changed = (n, v) => { if (n == "mask" && v is string m && m.Length > 1) MaxLength = m.Length; }; }
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MaxValue;
         public DateTime MinDate { get { return MinValue; } set { MinValue = value; } }
