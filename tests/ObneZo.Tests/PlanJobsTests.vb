@@ -346,14 +346,29 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Foerder_New_Saved_ThenChanged()
+    Public Sub F_Foerder_New_Saved_ThenChanged_WithAnActivityProofChanged()
+        Sql("INSERT INTO T_FOERDER_MASSNAHME (KURZ, LANG, FOERDERFAHIG) VALUES (N'PFL', N'Pflanzung', 1)")
         InNewSubsidy("F-1", Sub(f)
                                 Click(f, "bbiSpeichern")
                                 Click(f, "bbiBearbeiten")
                                 M(f, "ucrBemerkung").Value = "Nordhang"
                                 Click(f, "bbiSpeichern")
+                                ' Released, the case takes activity proofs: a new line saved, then edited and saved again.
+                                Click(f, "bciFreigaben")
+                                M(f, "xtc").SelectedTabPage = M(f, "xtpTatigkeitsnachweis")
+                                Click(f, "bbiNeu")
+                                Dim gv = M(f, "gvTatigkeit")
+                                gv.SetFocusedRowCellValue("ID_T_FORDER_MASSNAHME", 1)
+                                gv.SetFocusedRowCellValue("MENGE", 2D)
+                                gv.SetFocusedRowCellValue("LEISTUNGSDATUM", New Date(2026, 4, 1))
+                                Click(f, "bbiSpeichern")
+                                Click(f, "bbiBearbeiten")
+                                gv.SetFocusedRowCellValue("BEMERKUNG", "Reihe 2")
+                                Click(f, "bbiSpeichern")
                             End Sub)
         Assert.Equal("", Messages())
+        Dim a = DorlaVex.C_Data.Table("SELECT BEMERKUNG, ID_USERS, ID_USERS_ANDERUNG, DATUM_ANDERUNG IS NOT NULL FROM FORDER_TATIGKEITSNACHWEIS")
+        Assert.Equal("Reihe 2|1|1|1", String.Join("|", a.Rows(0).ItemArray))
         Dim k = DorlaVex.C_Data.Table("SELECT NUMMER, ID_ADR_WB, ID_T_FOERDER_KATEGORIE, ID_ADR_FOERDER, BEMERKUNG, ID_USERS FROM FOERDER_KOPF")
         Assert.Equal(1, k.Rows.Count)
         Assert.Equal("F-1|1|1|1|Nordhang|1", String.Join("|", k.Rows(0).ItemArray))
