@@ -94,6 +94,8 @@ ALTER TABLE AUFTRAG_DOKUMENTE ADD DATUM_ANDERUNG DATETIME NULL
 GO
 ALTER TABLE AUFTRAG_DOKUMENTE ADD ID_USERS_ANDERUNG INT NULL
 GO
+ALTER TABLE AUFTRAG_DOKUMENTE ADD DOKUMENT_FILE VARBINARY(MAX) NULL
+GO
 -- The contract list's columns (027 C_Gen_Vertrag, F_DetailInfo): who locked, released and closed the contract, its signatures'
 -- captions, whether they are needed for the release, and when they changed; the goods lines' free fields and weights.
 ALTER TABLE VERTRAG_KOPF ADD ID_USERS_GESPERRT INT NULL

@@ -153,10 +153,11 @@ namespace Microsoft.Data.SqlClient
                 s = "VACUUM INTO \u0001" + k + "\u0002";
             }
             s = Regex.Replace(s, @"^\s*DECLARE\s+@(\w+)\s+INT\s+EXEC(UTE)?\s+@\1\s*=\s*sp_updatestats\s+SELECT\s+@\1\s*;?\s*$", "ANALYZE; SELECT 0", I);
-            // DECLARE @v type = expression SELECT ... @v ...: one value declared for the select after it (a drawn area's size,
-            // C_Map.GetPolygonArea); the select reads the expression in its place.
-            var declared = Regex.Match(s, @"^\s*DECLARE\s+@(\w+)\s+(?!TABLE\b)\w+\s*=\s*((?:(?!\bSET\b).)+?)\s+(SELECT\b.*)$", I | RegexOptions.Singleline);
-            if (declared.Success) s = Regex.Replace(declared.Groups[3].Value, "@" + declared.Groups[1].Value + @"\b", "(" + declared.Groups[2].Value + ")");
+            // DECLARE @v [AS] type = expression SELECT (or UPDATE) ... @v ...: one value declared for the statement after it (a drawn
+            // area's size, C_Map.GetPolygonArea; one load's GUID for the selected delivery notes); the statement reads the expression,
+            // taken once, in its place.
+            var declared = Regex.Match(s, @"^\s*DECLARE\s+@(\w+)\s+(?:AS\s+)?(?!TABLE\b)\w+\s*=\s*((?:(?!\bSET\b).)+?)(?:\s+|(?<=\)))((?:SELECT|UPDATE)\b.*)$", I | RegexOptions.Singleline);
+            if (declared.Success) s = Regex.Replace(declared.Groups[3].Value, "@" + declared.Groups[1].Value + @"\b", "(SELECT " + declared.Groups[2].Value + ")");
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
             // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.

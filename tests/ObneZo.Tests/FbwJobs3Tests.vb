@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -237,22 +237,11 @@ Public Class FbwJobs3Tests
         FiveMeasures()
         Dim file As String = IO.Path.Combine(_dir, "Zaunplan.txt")
         IO.File.WriteAllText(file, "Zaun 120 m")
-        ' The open dialog answered with the test's file, as its Open button leaves it.
-        Dim pick As New Timer With {.Interval = 200}
-        AddHandler pick.Tick, Sub()
-                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                                  If d Is Nothing Then Exit Sub
-                                  pick.Stop()
-                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
-                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {file})
-                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
-                                  d.DialogResult = DialogResult.OK
-                              End Sub
+        Dim pick = PickFile(file)
         Try
             InForm(Of Global.ObneZo.F_OBRINO_Massnahme)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "OBRINO_SONSTIGES", 5, False),
                                                       Sub(f)
                                                           LogistikJobsTests.M(f, "xtcOBRINO").SelectedTabPage = LogistikJobsTests.M(f, "xtpDokumente")
-                                                          pick.Start()
                                                           LogistikJobsTests.Click(f, "bbiDocNeu")
                                                           Dim t = CType(LogistikJobsTests.M(LogistikJobsTests.M(f, "ucDokumente"), "gcDoc").DataSource, DataTable)
                                                           Assert.True(1 = t.Rows.Count, Messages())

@@ -113,6 +113,20 @@ Public Class LogistikJobs5Tests
     End Sub
 
     <Fact>
+    Public Sub DeliveryNotes_GroupedIntoOneLoad_FromTheRibbonItem()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'LS-001', 1, 18, 0, 1), (N'LS-002', 2, 20, 0, 1)")
+        Dim failures = InMainWindow(
+            Function(f)
+                ImportJobsTests.FocusNode(f, "LIEFERSCHEIN")
+                CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
+                LogistikJobsTests.Click(f, "bbiLfsLadungGroupAdd")
+                Return New List(Of String)
+            End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.Equal({"1|2"}, LogistikJobs4Tests.Rows("SELECT COUNT(DISTINCT GUID_LADUNG), COUNT(GUID_LADUNG) FROM LIEFERSCHEIN"))
+    End Sub
+
+    <Fact>
     Public Sub TimberEntries_CopiedFromTheSelectedList_IntoTheChosenOne_OnTheirPile()
         For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
                        "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",

@@ -61,6 +61,22 @@ Public MustInherit Class FreshDatabaseTest
         DirectCast(GetType(WfpLocCore.C_Loc).GetField("colMeldung", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Microsoft.VisualBasic.Collection).Clear()
     End Sub
 
+    ''' <summary>Answers the next open-file dialog with pFile, as its Open button leaves it (the caller disposes the timer).</summary>
+    Protected Shared Function PickFile(pFile As String) As Windows.Forms.Timer
+        Dim pick As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim d = Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                                  If d Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                  GetType(Windows.Forms.FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
+                                  GetType(Windows.Forms.FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                  d.DialogResult = Windows.Forms.DialogResult.OK
+                              End Sub
+        pick.Start()
+        Return pick
+    End Function
+
     ''' <summary>The messages shown since the last call (the message log, emptied).</summary>
     Protected Function Messages() As String
         Dim log As String = Path.Combine(_dir, "messages.log")

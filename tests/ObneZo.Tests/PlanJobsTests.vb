@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
@@ -127,18 +127,39 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
-    Public Sub F_Auftrag_JournalEntry_New_Saved()
-        InNewOrder(0, Sub(f)
-                          M(f, "uctAuftragsname").Value = "Pflege"
-                          Click(f, "bbiSpeichern")
-                          M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpJournale")
-                          Click(f, "bbiNeu")
-                          M(f, "uctBetreff").Value = "Begang mit Eigentümer"
-                          Click(f, "bbiSpeichern")
-                      End Sub)
+    Public Sub F_Auftrag_JournalEntry_New_Saved_AFileAddedToIt()
+        Dim file As String = Path.Combine(_dir, "Protokoll.txt")
+        System.IO.File.WriteAllText(file, "Begang")
+        Using pick = PickFile(file)
+            InNewOrder(0, Sub(f)
+                              M(f, "uctAuftragsname").Value = "Pflege"
+                              Click(f, "bbiSpeichern")
+                              M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpJournale")
+                              Click(f, "bbiNeu")
+                              M(f, "uctBetreff").Value = "Begang mit Eigentümer"
+                              Click(f, "bbiSpeichern")
+                              Click(f, "bbiDocNeu")
+                          End Sub)
+        End Using
         Dim j = DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF, BETREFF FROM AUFTRAG_JOURNAL")
         Assert.True(1 = j.Rows.Count, Messages())
         Assert.Equal("1|Begang mit Eigentümer", String.Join("|", j.Rows(0).ItemArray))
+        Assert.Equal("1|Protokoll.txt|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_JOURNAL, DOKUMENTE_NAME, ID_USERS_ANDERUNG FROM AUFTRAG_JOURNAL_DOKUMENTE").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Auftrag_DocumentsPage_AFileAdded_StoredWithItsContent()
+        Dim file As String = Path.Combine(_dir, "Karte.txt")
+        System.IO.File.WriteAllText(file, "Abt. 12")
+        Using pick = PickFile(file)
+            InNewOrder(0, Sub(f)
+                              M(f, "uctAuftragsname").Value = "Pflege"
+                              Click(f, "bbiSpeichern")
+                              M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpDokumente")
+                              Click(f, "bbiDocNeu")
+                          End Sub)
+        End Using
+        Assert.Equal("1|Karte.txt|7", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF, DOKUMENT, LENGTH(DOKUMENT_FILE) FROM AUFTRAG_DOKUMENTE").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>

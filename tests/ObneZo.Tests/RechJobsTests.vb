@@ -113,6 +113,38 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Rech_GoodsFromAWorkOrdersReceipt_TakenOnAsALineOfTheOrder()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (N'7', N'Zaunmaterial', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, ID_ACL) VALUES (N'B-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE (ID_BELEGE_KOPF, ID_AUFTRAG_KOPF, ID_WARENKATALOG, MENGE) VALUES (1, 1, 1, 5)")
+        Dim failures As New List(Of Exception)
+        Dim picker As Form = Nothing
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                    Sub(w)
+                        ' The order picker: the receipt's line checked, then taken on.
+                        Using tp = OnDialog(Of Global.ObneZo.F_Rech_Waren_Auftrag)(
+                            Sub(a)
+                                picker = a
+                                For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In CType(M(a, "tlAK"), DevExpress.XtraTreeList.TreeList).Nodes(0).Nodes(0).Nodes
+                                    n.Checked = True
+                                Next
+                                Click(a, "bbiAuswahl")
+                            End Sub, failures)
+                            Click(w, "bbiAuftragProjekt")
+                        End Using
+                        Click(w, "bbiAbbrechen")
+                    End Sub, failures)
+                    Click(f, "bbiArtPos")
+                End Using
+            End Sub)
+        picker?.Dispose()
+        Assert.Equal("Zaunmaterial|5|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT LANG, CAST(MENGE AS INT), TYP_AUFTRAG, ID_AUFTRAG_KOPF FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub F_Rech_GoodsPosition_WithoutUnit_IsRefusedWithItsMessage()
         Dim failures As New List(Of Exception)
         InInvoice(failures,
@@ -170,6 +202,23 @@ Public Class RechJobsTests
                 Assert.True(M(f, "uctNummer").ValueLock)
             End Sub)
         Assert.Equal("B-1|1|80|Motorsägenkette|1", String.Join("|", DorlaVex.C_Data.Table("SELECT NUMMER, BELEGART, CAST(RECHNUNG_BETRAG AS FLOAT), ZAHLUNGSGRUND, ID_ACL FROM BELEGE_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub F_Belege_AttachmentAdded_StoredWithTheUser()
+        Dim file As String = IO.Path.Combine(_dir, "Quittung.txt")
+        IO.File.WriteAllText(file, "Kette")
+        Using pick = PickFile(file)
+            InNewReceipt(
+                Sub(f)
+                    M(f, "uctNummer").Value = "B-1"
+                    M(f, "ucnRechnungsBetrag").Value = "80"
+                    M(f, "ucdRechnungsDatum").Value = New Date(2026, 3, 2)
+                    Click(f, "bbiSpeichern")
+                    Click(f, "bbiDocNeu")
+                End Sub)
+        End Using
+        Assert.Equal("1|1|Quittung.txt|6", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_BELEGE_KOPF, ID_USERS, DOKUMENT, LENGTH(DOKUMENT_FILE) FROM BELEGE_KOPF_ANHANGE").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
