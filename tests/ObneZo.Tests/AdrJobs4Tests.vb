@@ -304,6 +304,23 @@ Public Class AdrJobs4Tests
     End Sub
 
     <Fact>
+    Public Sub SubsidiesTab_AGrantsDocumentStored()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, TYP) VALUES (N'FBG', N'WBFBG')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_FOERDER (ID_ADR, ZUWENDUNGSBESCHEID) VALUES (1, N'ZB-2026-7')")
+        Dim file As String = IO.Path.Combine(_dir, "Bescheid.txt")
+        IO.File.WriteAllText(file, "Bescheid 7")
+        Dim pick = VertragJobsTests.AnswerOpenDialog(file)
+        Try
+            Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc) AdrJobs3Tests.Click(uc, "bbiDocNeu"))
+            Assert.Contains("IN-AD-03", shown)
+        Finally
+            pick.Dispose()
+        End Try
+        Assert.Equal("Bescheid.txt|11|1", String.Join("|", DorlaVex.C_Data.Table("SELECT DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS_ANDERUNG FROM ADR_FOERDER").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub ReceiptsTab_AnInvoiceDocumentListed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ADR_KU, RE_NUMMER) VALUES (1, N'R-2026-5')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'R-2026-5.pdf')")

@@ -129,6 +129,22 @@ Public Class FbwJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_FBW_Betriebswerk_StandsSheetPrinted_IsKeptWithTheStand()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        InPlan(Sub(f)
+                   Dim tl = CType(M(f, "tlQuasator"), DevExpress.XtraTreeList.TreeList)
+                   tl.SetFocusedNode(tl.FindNodes(Function(x) x.Tag IsNot Nothing AndAlso CType(x.Tag, CalbeTra.MyList).ID = 1).First())
+                   ' Asked whether to print anew (Yes); the merged sheets are shown.
+                   Dim failed = WhenShown(Of CalneRio.F_ViewerPdf)(Sub(v) Exit Sub)
+                   Click(f, "bbiDruck")
+                   If failed() IsNot Nothing Then Throw failed()
+               End Sub)
+        Dim d = DorlaVex.C_Data.Table("SELECT ID_T_QUASATOR, ID_USERS, ID_USERS_ANDERUNG FROM T_QUASATOR_DOKUMENTE WHERE DOKUMENT_FILE IS NOT NULL AND DATUM_ANDERUNG IS NOT NULL")
+        Assert.True(1 = d.Rows.Count, Messages())
+        Assert.Equal("1|1|1", String.Join("|", d.Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub F_FBW_Betriebswerk_MapImageWithoutAStand_IsRefused()
         InPlan(Sub(f) Click(f, "bbiMapImageSave"))
         Assert.Contains("FE-MP-04", Messages())

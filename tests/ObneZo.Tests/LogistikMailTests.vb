@@ -255,6 +255,30 @@ Public Class LogistikMailTests
     End Sub
 
     <Fact>
+    Public Sub FreeObject_OnItsTypesMap_AKmlAreaImported()
+        HochstandType()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
+        Dim file As String = IO.Path.Combine(_dir, "Hochstand.kml")
+        IO.File.WriteAllText(file, "<kml xmlns=""http://www.opengis.net/kml/2.2""><Placemark><Polygon><outerBoundaryIs><LinearRing><coordinates>7.85,47.99,0 7.86,47.99,0 7.86,48.0,0 7.85,47.99,0</coordinates></LinearRing></outerBoundaryIs></Polygon></Placemark></kml>")
+        Dim pick = VertragJobsTests.AnswerOpenDialog(file), shown As String = ""
+        Try
+            InDialog(Of CalneRio.F_A_GTO_Map)(Sub(f)
+                                                 ImportJobsTests.FocusNode(f, "FREIOBJEKTE_GTO_HOCHSTAND")
+                                                 LogistikJobsTests.Click(f, "bbiMap")
+                                             End Sub,
+                                             Sub(m)
+                                                 LogistikJobsTests.Click(m, "bbiKMLFlaeche")
+                                                 shown = Messages()
+                                             End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+        Assert.Contains("IN-GL-23", shown)
+        Assert.Equal("Hochstand.kml|1|POLYGON", String.Join("|", DorlaVex.C_Data.Table("SELECT O.DOKUMENT, K.GTO_ID, K.TYP FROM GEO_GTO_KARTE K JOIN GEO_POSITION P ON P.ID = K.ID_GEO_POSITION JOIN GEO_POSITION_ORIG O ON O.ID = P.ID_GEO_POSITION_ORIG").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub FreeObjectType_TableRenamed_ItsObjectsListedUnderTheNewName()
         HochstandType()
         InDialog(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub(f) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "OBJEKTTYPEN", 1, False),

@@ -226,6 +226,105 @@ Public Class VertragJobsTests
         Assert.Equal(2D, CDec(DorlaVex.C_Data.Table("SELECT WERT FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & idNew).Rows(0)(0)))
     End Sub
 
+    ''' <summary>The owner's forest-care contract W-1 with a planned measure (2 ha) and a proof, his site 12a (4.5 ha) and
+    ''' district Eichwald, opened with the node's Bearbeiten; pSteps runs on it once shown, then it is closed.</summary>
+    Private Sub InCareContract(pSteps As Action(Of CalneRio.F_Waldpflegevertrag))
+        For Each q In {"INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Wald Ost', N'Wald Ost')",
+                       "INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_ACL) VALUES (N'W-1', 1, 1)",
+                       "INSERT INTO WPV_PLAN (ID_WPV_KOPF, BESCHREIBUNG, HEKTAR) VALUES (1, N'Mahd', 2)",
+                       "INSERT INTO WPV_NACHWEIS (ID_WPV_KOPF, MENGE) VALUES (1, 1)",
+                       "INSERT INTO T_QUASATOR (KURZ, WO1, ID_ADR_WB, HEKTAR, ORTSNAME) VALUES (N'12a', N'Nordwald', 1, 4.5, N'Nordhang')",
+                       "INSERT INTO T_GEMARKUNG (GEMARKUNG, GEMARKUNGSKENNZAHL, ID_ADR_WB) VALUES (N'Eichwald', N'1234', 1)",
+                       "INSERT INTO ADR_GEMARKUNGEN (ID_T_GEMARKUNG, ID_ADR_WB) VALUES (1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The only window: it opens modal, and pSteps runs once it is shown.
+        Dim f As CalneRio.F_Waldpflegevertrag = Nothing
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               f = Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault(Function(o) o.Visible)
+                               If f Is Nothing Then Exit Sub
+                               t.Stop()
+                               Try
+                                   pSteps(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                           End Sub
+        t.Start()
+        Try
+            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "WALDPFLEGEVERTRAGE", 1, False)
+        Finally
+            t.Dispose()
+            f?.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+    End Sub
+
+    ''' <summary>On the contract's page pPage and its list pList (of the tabs pTabs), the table actions' Neu (bbiAddData) takes
+    ''' the first row of the picker T.</summary>
+    Private Shared Sub AddFromPicker(Of T As Form)(f As Object, pPage As String, pTabs As String, pList As String)
+        Dim failures As New List(Of Exception)
+        Page(f, pPage)
+        M(f, pTabs).SelectedTabPage = M(f, pList)
+        Using tm = LogistikJobs2Tests.OnDialog(Of T)(Sub(d) Click(d, "bbiAuswahl"), failures)
+            Click(f, "bbiAddData")
+        End Using
+        If failures.Count > 0 Then Throw failures(0)
+    End Sub
+
+    ''' <summary>Shows the contract's page pPage as a click on its tab does.</summary>
+    Private Shared Sub Page(f As Object, pPage As String)
+        M(f, "xtcWpv").SelectedTabPage = M(f, pPage)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(f, "xtcWpv"), {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub F_Waldpflegevertrag_SiteAddedToThePlan_DistrictToTheProof_LinkedWithTheUser()
+        ' The site's hectares are added to the plan's (asked, Yes).
+        InCareContract(Sub(f)
+                           AddFromPicker(Of CalneRio.F_A_T_QUASATOR)(f, "xtpWpvPlanung", "xtcPlanungTables", "xtpPlanWO")
+                           AddFromPicker(Of CalneRio.F_A_T_GEMARKUNG)(f, "xtpWpvNachweis", "xtcLNWTables", "xtpLNWGem")
+                       End Sub)
+        Assert.Equal("1|1|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_PLAN, ID_T_QUASATOR, ID_USERS, ID_USERS_ANDERUNG FROM WPV_PLAN_T_QUASATOR WHERE DATUM IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("65|Nordhang|1", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(HEKTAR * 10 AS INT), ORTSNAME, ID_USERS_ANDERUNG FROM WPV_PLAN").Rows(0).ItemArray))
+        Assert.Equal("1|1|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_NACHWEIS, ID_T_GEMARKUNG, ID_USERS, ID_USERS_ANDERUNG FROM WPV_NACHWEIS_T_GEMARKUNG WHERE DATUM IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    ''' <summary>The next open dialog shown is answered with pFile, as its Open button leaves it (the timer returned is started).</summary>
+    Friend Shared Function AnswerOpenDialog(pFile As String) As Timer
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
+                                  If d Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
+                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+                                  d.DialogResult = DialogResult.OK
+                              End Sub
+        pick.Start()
+        Return pick
+    End Function
+
+    <Fact>
+    Public Sub F_Waldpflegevertrag_DocumentsPage_AFilePickedIsStored()
+        Dim file As String = Path.Combine(_dir, "Zaunplan.txt")
+        IO.File.WriteAllText(file, "Zaun 120 m")
+        Dim pick = AnswerOpenDialog(file)
+        Try
+            InCareContract(Sub(f)
+                               Page(f, "xtpWpvDokumente")
+                               Click(f, "bbiNeu")
+                           End Sub)
+        Finally
+            pick.Dispose()
+        End Try
+        Assert.Equal("1|Zaunplan.txt|10|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_KOPF, DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS, ID_USERS_ANDERUNG FROM WPV_DOKUMENTE").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
     <Fact>
     Public Sub WALDPFLEGEVERTRAGE_Loschen_DeletesTheContractWithItsPlansAndProofs()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER) VALUES (N'W-1')")

@@ -193,6 +193,17 @@ Public Class WfpNGgisTests
         Assert.Equal("Eichwald", shown)
     End Sub
 
+    <Fact>
+    Public Sub DistrictTile_ThePositionsAreaAssignedAgain_IsRefused()
+        ' The district opened on the position that is its area already: assigning the position to it again is refused.
+        Dim shown = TileOpens(Of CalneRio.F_A_T_GEMARKUNG)("tiGemarkung", Sub(adr) AppMgrRun("RunGEM", "1"),
+            Function(f)
+                CType(f.GetType().GetProperty("bbiQGISFlaeche", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraBars.BarItem).PerformClick()
+                Return File.ReadAllText(_log)
+            End Function)
+        Assert.Contains("FE-SD-07", shown)
+    End Sub
+
     Private Shared Function Focused(f As Windows.Forms.Form, view As String, field As String) As String
         Dim gv = CType(f.GetType().GetProperty(view, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
         Return CStr(gv.GetFocusedRowCellValue(field))
