@@ -194,6 +194,35 @@ Public Class SettingsJobs5Tests
     End Sub
 
     <Fact>
+    Public Sub District_AKmlAreaAssigned_ItsOutlineIsStored()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEMARKUNG, FLURSTUECK) VALUES (N'Hohenau', N'12/1')")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "Hohenau.kml")
+        IO.File.WriteAllText(file, "<kml xmlns=""http://www.opengis.net/kml/2.2""><Placemark><Polygon><outerBoundaryIs><LinearRing><coordinates>7.85,47.99,0 7.86,47.99,0 7.86,48.0,0 7.85,47.99,0</coordinates></LinearRing></outerBoundaryIs></Polygon></Placemark></kml>")
+        Dim shown As String = ""
+        Dim failure As New List(Of Exception)
+        Dim pick = VertragJobsTests.AnswerOpenDialog(file)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
+                                            Sub(d)
+                                                AdrJobs3Tests.Click(d, "bbiKMLFlaeche")
+                                                shown = Messages()
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "T_GEMARKUNG", False)
+                                        Finally
+                                            tm.Dispose()
+                                            pick.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("IN-GL-23", shown)
+        Assert.Equal("Hohenau.kml|POLYGON", String.Join("|", DorlaVex.C_Data.Table("SELECT O.DOKUMENT, G.TYP FROM T_GEMARKUNG_GEO G JOIN GEO_POSITION P ON P.ID = G.ID_GEO_POSITION JOIN GEO_POSITION_ORIG O ON O.ID = P.ID_GEO_POSITION_ORIG").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub HtmlPreview_ShowsTheFocusedAddress()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, MATCHCODE, NAME) VALUES (N'4711', N'Forstgut Ebner', N'EBNER', N'Ebner')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MIDETOR32_DOKUMENTE (ID_ADR, ART, DOC_NUMMER) SELECT ID, N'Gutschrift', N'GS-17' FROM ADR WHERE NUMMER = N'4711'")
