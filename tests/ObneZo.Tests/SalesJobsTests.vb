@@ -81,6 +81,17 @@ Public Class SalesJobsTests
     End Sub
 
     ''' <summary>The invoice node's Neu; pSteps on the wizard once shown. What fails is thrown with the messages shown.</summary>
+    ''' <summary>The list selection (F_IZ_Ribb), once shown: its first list's entries all added, then Weiter.</summary>
+    Private Shared Function AllOfTheListsFirstNode(pFailures As List(Of Exception)) As Timer
+        Return LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+            Sub(z)
+                Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                LogistikJobsTests.Click(z, "bbiEinfugenAlles")
+                LogistikJobsTests.Click(z, "bbiWeiter")
+            End Sub, pFailures)
+    End Function
+
     Private Sub InWizard(pSteps As Action(Of Global.ObneZo.F_VermWizzard, List(Of Exception)))
         Dim failures As New List(Of Exception)
         ' A step that fails asks whether to give the invoice up: Yes, the wizard closes.
@@ -158,13 +169,7 @@ Public Class SalesJobsTests
         InWizard(Sub(w, f)
                      TileNext(w, 2)
                      TileNext(w, 1)
-                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
-                         Sub(z)
-                             Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
-                             tl.FocusedNode = tl.Nodes(0).Nodes(0)
-                             LogistikJobsTests.Click(z, "bbiEinfugenAlles")
-                             LogistikJobsTests.Click(z, "bbiWeiter")
-                         End Sub, f)
+                     Using tz = AllOfTheListsFirstNode(f)
                          TileNext(w, 1)
                      End Using
                      Zahlart(w)
@@ -220,13 +225,7 @@ Public Class SalesJobsTests
                              n.ValueCheck()
                              LogistikJobsTests.Click(d, "bbiWeiter")
                          End Sub, f),
-                           tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
-                         Sub(z)
-                             Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
-                             tl.FocusedNode = tl.Nodes(0).Nodes(0)
-                             LogistikJobsTests.Click(z, "bbiEinfugenAlles")
-                             LogistikJobsTests.Click(z, "bbiWeiter")
-                         End Sub, f)
+                           tz = AllOfTheListsFirstNode(f)
                          TileNext(w, 1)
                      End Using
                      Zahlart(w)

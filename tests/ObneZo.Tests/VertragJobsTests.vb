@@ -240,27 +240,18 @@ Public Class VertragJobsTests
         Next
         ' The only window: it opens modal, and pSteps runs once it is shown.
         Dim f As CalneRio.F_Waldpflegevertrag = Nothing
-        Dim failure As Exception = Nothing
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               f = Application.OpenForms.OfType(Of CalneRio.F_Waldpflegevertrag)().FirstOrDefault(Function(o) o.Visible)
-                               If f Is Nothing Then Exit Sub
-                               t.Stop()
-                               Try
-                                   pSteps(f)
-                               Catch ex As Exception
-                                   failure = ex
-                               End Try
-                               f.Close()
-                           End Sub
-        t.Start()
+        Dim failures As New List(Of Exception)
+        Dim t = LogistikJobs2Tests.OnDialog(Of CalneRio.F_Waldpflegevertrag)(Sub(d)
+                                                                                  f = d
+                                                                                  pSteps(d)
+                                                                              End Sub, failures)
         Try
             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "WALDPFLEGEVERTRAGE", 1, False)
         Finally
             t.Dispose()
             f?.Dispose()
         End Try
-        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        If failures.Count > 0 Then Throw New Exception("in the form; messages: " & Messages(), failures(0))
     End Sub
 
     ''' <summary>On the contract's page pPage and its list pList (of the tabs pTabs), the table actions' Neu (bbiAddData) takes
