@@ -38,7 +38,7 @@ namespace Microsoft.Data.SqlClient
         public override decimal GetDecimal(int ordinal) => Convert.ToDecimal(GetValue(ordinal));
         public override double GetDouble(int ordinal) => _r.GetDouble(ordinal);
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
-        public override Type GetFieldType(int ordinal) => IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) || CaseOfInts(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
+        public override Type GetFieldType(int ordinal) => IsDate(ordinal) ? typeof(DateTime) : IsBit(ordinal) ? typeof(bool) : Numeric(ordinal) ? typeof(decimal) : Narrow(ordinal) || CaseOfInts(ordinal) ? typeof(int) : _r.GetFieldType(ordinal);
         public override float GetFloat(int ordinal) => _r.GetFloat(ordinal);
         public override Guid GetGuid(int ordinal) => _r.GetGuid(ordinal);
         public override short GetInt16(int ordinal) => _r.GetInt16(ordinal);
@@ -51,6 +51,7 @@ namespace Microsoft.Data.SqlClient
         {
             object v = _r.GetValue(ordinal);
             if (v is long b && IsBit(ordinal)) return b != 0;
+            if (v is string && IsDate(ordinal)) return _r.GetDateTime(ordinal);
             if ((v is double || v is long) && Numeric(ordinal)) return Convert.ToDecimal(v);
             return v is long l && l >= int.MinValue && l <= int.MaxValue && Narrow(ordinal) ? (object)(int)l : v;
         }
@@ -136,6 +137,32 @@ namespace Microsoft.Data.SqlClient
                     }
             }
             return _bits.Count > 0 && _r.GetFieldType(ordinal) == typeof(long) && _bits.Contains(_r.GetName(ordinal));
+        }
+        // SQL Server reads ISNULL/COALESCE(a, b, ...) [AS] name over date columns (table.column; a bare column: of the first table
+        // after FROM) as datetime; SQLite gives the text kept: such columns read as DateTime here.
+        private HashSet<string> _dates;
+        private bool IsDate(int ordinal)
+        {
+            if (_dates == null)
+            {
+                _dates = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+                string text = _cmd.CommandText ?? "", from = Regex.Match(text, @"\bFROM\s+(\w+)", RegexOptions.IgnoreCase).Groups[1].Value;
+                foreach (Match m in Regex.Matches(text, @"\b(?:IFNULL|COALESCE)\s*\(((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                {
+                    bool all = true;
+                    foreach (string a in Regex.Replace(m.Groups[1].Value, @"\b(?:IFNULL|COALESCE)\s*\(|\)", "", RegexOptions.IgnoreCase).Split(','))
+                        using (var q = _cmd.Connection.CreateCommand())
+                        {
+                            Match c = Regex.Match(a, @"^\s*(?:(\w+)\.)?(\w+)\s*$");
+                            q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) LIKE '%DATE%'";
+                            q.Parameters.AddWithValue("@t", c.Groups[1].Success ? c.Groups[1].Value : from);
+                            q.Parameters.AddWithValue("@c", c.Groups[2].Value);
+                            all = all && c.Success && q.ExecuteScalar() != null;
+                        }
+                    if (all) _dates.Add(m.Groups[2].Value);
+                }
+            }
+            return _dates.Count > 0 && string.IsNullOrEmpty(_r.GetDataTypeName(ordinal)) && _dates.Contains(_r.GetName(ordinal));
         }
         public override bool IsDBNull(int ordinal) => _r.IsDBNull(ordinal);
         public override DataTable GetSchemaTable() => _r.GetSchemaTable();

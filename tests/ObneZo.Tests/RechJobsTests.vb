@@ -116,7 +116,7 @@ Public Class RechJobsTests
     Public Sub F_Rech_GoodsFromAWorkOrdersReceipt_TakenOnAsALineOfTheOrder()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (N'7', N'Zaunmaterial', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, ID_ACL) VALUES (N'B-1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, ID_ACL, DATUM) VALUES (N'B-1', 1, '2026-03-02')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE (ID_BELEGE_KOPF, ID_AUFTRAG_KOPF, ID_WARENKATALOG, MENGE) VALUES (1, 1, 1, 5)")
         Dim failures As New List(Of Exception)
         Dim picker As Form = Nothing
