@@ -177,6 +177,43 @@ Public Class SalesJobsTests
     End Sub
 
     <Fact>
+    Public Sub NewInvoice_FromTimberGoods_TheListsGoodsRowDoubleClicked_ItsCustomerAndLine_Saved()
+        Kunde()
+        Stamm()
+        Sql("INSERT INTO WARENKATALOG (NUMMER, KURZ, LANG, BEZEICHNUNG) VALUES (N'W1', N'BH', N'Brennholz', N'Brennholz')",
+            "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+            "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+            "INSERT INTO HAB_WAREN (ID_HAB_KOPF, ID_WARENKATALOG) VALUES (1, 1)",
+            "INSERT INTO HAB_WAREN_RECH_DATA (ID_HAB_WAREN, ID_T_KAT_ADRESS, ID_ADR, MENGE, ID_T_ME, PREIS_EINH, ID_T_MWST) VALUES (1, 1, 1, 4, 1, 25, 1)")
+        ' The articles' tile, "from timber goods", the start tile; the list's node, its goods row double-clicked.
+        InWizard(Sub(w, f)
+                     TileNext(w, 2)
+                     TileNext(w, 2)
+                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                         Sub(z)
+                             Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
+                             tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                             Dim g = CType(LogistikJobsTests.M(z, "gcIZ"), DevExpress.XtraGrid.GridControl)
+                             Dim v = CType(g.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                             Dim y = Enumerable.Range(0, g.Height).First(Function(i) v.CalcHitInfo(New Drawing.Point(5, i)).InRow)
+                             v.FocusedRowHandle = 0 ' the row clicked, then double-clicked where it is shown
+                             v.SelectRow(0)
+                             Cursor.Position = g.PointToScreen(New Drawing.Point(5, y + 2))
+                             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+                             LogistikJobsTests.Click(z, "bbiWeiter")
+                         End Sub, f)
+                         TileNext(w, 1)
+                     End Using
+                     Zahlart(w)
+                     Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
+                         NextClick(w)
+                     End Using
+                 End Sub)
+        Assert.Equal("1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_KU, (SELECT ID_RECH_WAREN FROM HAB_WAREN_RECH_DATA) FROM RECH_KOPF").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Brennholz|4|25", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, CAST(MENGE AS FLOAT), CAST(PREIS_EINH AS FLOAT) FROM RECH_WAREN").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub NewInvoice_Timber_FromTheListsEntries_ItsSalesSmallCustomerAndPrice()
         TimberTile(1, Sub(w, f) NextClick(w))
         Assert.DoesNotContain("SI-RE-08", Messages()) ' the list's entry has its price: the save asks nothing

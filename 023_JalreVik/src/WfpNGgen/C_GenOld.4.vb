@@ -113,6 +113,8 @@ Partial Public Class C_GenOld
                 mColString = "2;14;136;22;17;18;23"
             Case "RECH_HDS"
                 mColString = "59;57;60;66;67;68;71"
+            Case "RECH_HW"
+                mColString = Join(GenModuleOf("HAB", pNodeTag).GetDefaultColumnIds(pNodeTag).Select(Function(i) CStr(i)).ToArray(), ";")
             Case Else
                 ' Left returns the whole tag when it is shorter than the count, so short tags fail
                 ' the prefix test instead of raising an error.

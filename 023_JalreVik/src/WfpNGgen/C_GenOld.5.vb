@@ -127,7 +127,7 @@ Partial Public Class C_GenOld
                     GenComboTypArr(pArrComboByRef, pNodeTag)
                 ElseIf Left(pNodeTag, 10) = "HAB_KOMBI_" Or pNodeTag = "HAB" Or pNodeTag = "HIZ" Or pNodeTag = "ABSCHLAG" Or
                     pNodeTag = "LAGER_HDS" Or pNodeTag = "RECH_HDS" Or pNodeTag = "AUFTRAG_HDS" Or pNodeTag = "BM_HDS" Or pNodeTag = "ANDERUNG_HDS" Or
-                    pNodeTag = "ANGEBOT_HDS" Or pNodeTag = "ABRECHNUNG" Then
+                    pNodeTag = "ANGEBOT_HDS" Or pNodeTag = "ABRECHNUNG" Or pNodeTag = "RECH_HW" Then
                     ' pLanguage is passed on only to this generator and the RECHFA one; the other
                     ' generators ignore it.
                     GenComboTypArr(pArrComboByRef, pNodeTag, pLanguage)

@@ -88,7 +88,7 @@ Partial Public Class C_GenOld
                 "LAGER_HDS",
                 "RECH_HDS", "AUFTRAG_HDS",
                  "ANDERUNG_HDS",
-                "BM_HDS", "ANGEBOT_HDS", "ABRECHNUNG"
+                "BM_HDS", "ANGEBOT_HDS", "ABRECHNUNG", "RECH_HW"
                 Return "HAB"
             Case "WARENKATALOG"
                 Return "WAREN"
