@@ -409,6 +409,22 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub AcceptanceSlip_ALineDeletedWithLoschen()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN (NUMMER) VALUES (N'AN-7')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANNAHMESCHEIN_DETAIL (ID_ANNAHMESCHEIN, MENGE, ORDNUNG) VALUES (1, 25, 1), (1, 5, 2)")
+        Dim shown As String = ""
+        InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", 1,
+            Sub(f)
+                M(f, "xtcAnnahmeschein").SelectedTabPage = M(f, "xtpDetail")
+                Click(f, "bbiLoschen") ' the first line is focused; asked first
+                shown = Messages()
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Contains("SI-GL-01", shown)
+        Assert.Equal({"5"}, DorlaVex.C_Data.Table("SELECT CAST(MENGE AS INT) FROM ANNAHMESCHEIN_DETAIL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub AcceptanceSlip_WithoutItsNumber_IsRefusedWithItsMessage()
         InNode(Of Global.ObneZo.F_BRIRIVO_Annahmeschein)("ANNAHMESCHEIN", 0,
             Sub(f)
