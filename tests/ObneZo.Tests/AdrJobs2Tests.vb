@@ -85,8 +85,9 @@ Public Class AdrJobs2Tests
     End Function
 
     <Fact>
-    Public Sub NewAddress_FromTheCategoryNode_SavedWithContactBankAndCategory()
+    Public Sub NewAddress_FromTheCategoryNode_SavedWithContactBankCategoryAndGroup()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME) VALUES (N'9001', N'MEIER', N'Meier', N'Karl')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GR_ADRESS (KURZ, LANG, UNZULASSIG) VALUES (N'WBV', N'Waldbesitzerverband', 0)")
         Dim forester As Integer = CInt(DorlaVex.C_Data.Table("SELECT ID FROM ADR").Rows(0)(0))
         Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Neu(m, "ADR_KUNDE", 0),
             Sub(f)
@@ -126,6 +127,8 @@ Public Class AdrJobs2Tests
                 Click(kat, "bbiBearbeiten")
                 Dim clbc = Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(kat, "clbcKategorie")
                 clbc.SetItemChecked(1, True)
+                ' And the group of the tree ticked.
+                Field(Of DevExpress.XtraTreeList.TreeList)(kat, "tlGruppe").Nodes(0)("CHK") = True
                 Click(kat, "bbiSpeichern")
                 Dim shownKat = Messages()
                 Assert.True(shownKat = "", "categories: " & shownKat)
@@ -136,6 +139,7 @@ Public Class AdrJobs2Tests
         Assert.Equal("1001", a("NUMMER").ToString)
         Assert.Equal("Revierförster", DorlaVex.C_Data.Table("SELECT FUNKTION FROM ADR_ANSPRECH WHERE ID_ADR_ANSPP = " & forester & " AND ID_ADR = " & a("ID").ToString).Rows.Cast(Of DataRow).Single()(0).ToString)
         Assert.Equal("KUNDE,LIEF", String.Join(",", DorlaVex.C_Data.Table("SELECT T.TYP FROM ADR_KAT K INNER JOIN T_KAT_ADRESS T ON T.ID = K.ID_T_KAT_ADRESS WHERE K.ID_ADR = " & a("ID").ToString & " ORDER BY T.TYP").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Equal("1", String.Join(",", DorlaVex.C_Data.Table("SELECT ID_T_GR_ADRESS FROM ADR_GR WHERE ID_ADR = " & a("ID").ToString).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
         Assert.Equal("DE02120300000000202051|Anna Fichte", String.Join(";", DorlaVex.C_Data.Table("SELECT IBAN || '|' || KONTOINHABER FROM ADR_BANK WHERE ID_ADR = " & a("ID").ToString).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 

@@ -246,15 +246,21 @@ Public Class AdrJobs3Tests
     End Sub
 
     <Fact>
-    Public Sub ContributionsTab_ListsTheContributionsWithTheirSum()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_BEITRAGTYP (NUMMER, LANG) VALUES (N'FL', N'Flächenbeitrag')")
+    Public Sub ContributionsTab_ListsTheContributionsWithTheirSum_ThenANewOneSaved()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_BEITRAGTYP (NUMMER, LANG) VALUES (N'FL', N'Flächenbeitrag'), (N'FX', N'Festbeitrag')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_BEITRAEGE (ID_ADR, ID_T_BEITRAGTYP, FIXBEITRAG, FLACHE, FLACHENBEIRTRAG, ANGEFANGENE) VALUES (1, 1, 10, 2.5, 4, 1)")
         Dim listed As String = ""
-        InTab(1, CalneRio.C_Adr.TabBeitrag, Sub(uc)
-                                                Dim gv = Grid(uc, "gvBeitrag")
-                                                listed = CDec(gv.GetRowCellValue(0, "SUM_BEITRAG")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "|" & Field(Of Object)(uc, "uchBeitragTyp").Value.ToString
-                                            End Sub)
+        Dim shown = InTab(1, CalneRio.C_Adr.TabBeitrag, Sub(uc)
+                                                            Dim gv = Grid(uc, "gvBeitrag")
+                                                            listed = CDec(gv.GetRowCellValue(0, "SUM_BEITRAG")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & "|" & Field(Of Object)(uc, "uchBeitragTyp").Value.ToString
+                                                            Click(uc, "bbiNeu")
+                                                            Field(Of Object)(uc, "uchBeitragTyp").ValueFillByID("2")
+                                                            Field(Of Object)(uc, "ucnFixBeitrag").Value = 7D
+                                                            Click(uc, "bbiSpeichern")
+                                                        End Sub)
         Assert.Equal("22.00|FL", listed)
+        Assert.True(shown = "", shown)
+        Assert.Equal("1|7.00", String.Join(";", DorlaVex.C_Data.Table("SELECT ID_ADR || '|' || printf('%.2f', FIXBEITRAG) FROM ADR_BEITRAEGE WHERE ID_T_BEITRAGTYP = 2").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
     ''' <summary>The wage tab of an employee: a wage group from yesterday to pUntil saved in the tab's dialog; what the tab
