@@ -132,6 +132,7 @@ Public Class AdrJobs2Tests
                 Click(kat, "bbiSpeichern")
                 Dim shownKat = Messages()
                 Assert.True(shownKat = "", "categories: " & shownKat)
+                Assert.Equal(2, Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(kat, "clbcKategorie").CheckedItemsCount) ' reloaded as stored
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
         Dim a = DorlaVex.C_Data.Table("SELECT ID, NAME, NUMMER FROM ADR WHERE ID <> " & forester).Rows.Cast(Of DataRow).Single()

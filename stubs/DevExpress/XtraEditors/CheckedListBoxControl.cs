@@ -29,26 +29,37 @@ namespace DevExpress.XtraEditors
         protected override void OnItemCheck(System.Windows.Forms.ItemCheckEventArgs ice)
         {
             if (ReadOnly) { ice.NewValue = ice.CurrentValue; return; }
-            var e = new ItemCheckingEventArgs(ice.Index, ice.NewValue, ice.CurrentValue);
-            ItemChecking?.Invoke(this, e);
-            if (e.Cancel) { ice.NewValue = ice.CurrentValue; return; }
-            ice.NewValue = e.NewValue;
+            if (!adding) // an item added with its check state is not a user's ticking
+            {
+                var e = new ItemCheckingEventArgs(ice.Index, ice.NewValue, ice.CurrentValue);
+                ItemChecking?.Invoke(this, e);
+                if (e.Cancel) { ice.NewValue = ice.CurrentValue; return; }
+                ice.NewValue = e.NewValue;
+            }
             base.OnItemCheck(ice);
             if (Items[ice.Index] is CheckedListBoxItem c) c.CheckState = ice.NewValue;
             var index = ice.Index; var state = ice.NewValue;
             BeginInvokeIfHandle(() => ItemCheck?.Invoke(this, new DevExpress.XtraEditors.Controls.ItemCheckEventArgs(index, state)));
         }
+        bool adding;
         void BeginInvokeIfHandle(Action a) { if (IsHandleCreated) BeginInvoke(a); else a(); }
         protected override ListBox.ObjectCollection CreateItemCollection() { return new CheckedListBoxItemList(this); }
         public new CheckedListBoxItemList Items { get { return (CheckedListBoxItemList)base.Items; } }
         /// <summary>The items of the list; Add also takes an item with its check state.</summary>
         public class CheckedListBoxItemList : CheckedListBox.ObjectCollection
         {
-            public CheckedListBoxItemList(CheckedListBoxControl owner) : base(owner) { }
+            readonly CheckedListBoxControl owner;
+            public CheckedListBoxItemList(CheckedListBoxControl owner) : base(owner) { this.owner = owner; }
+            /// <summary>Adds an item with its check state, without raising ItemChecking.</summary>
+            public new int Add(object item, CheckState check)
+            {
+                owner.adding = true;
+                try { return base.Add(item, check); } finally { owner.adding = false; }
+            }
             /// <summary>Adds an item checked or not; a list box item is always enabled, so enabled is not kept.</summary>
             public int Add(object item, CheckState check, bool enabled) { return Add(item, check); }
             /// <summary>Adds a CheckedListBoxItem of the value, checked or not.</summary>
-            public new int Add(object value, bool isChecked) { return base.Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, isChecked), isChecked); }
+            public new int Add(object value, bool isChecked) { return Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, isChecked), isChecked ? CheckState.Checked : CheckState.Unchecked); }
             /// <summary>Adds a CheckedListBoxItem of the value and its text, checked or not.</summary>
             public int Add(object value, string description, CheckState check, bool enabled) { return Add(new DevExpress.XtraEditors.Controls.CheckedListBoxItem(value, description, check), check); }
             /// <summary>The CheckedListBoxItem of this value (null if none).</summary>
