@@ -310,7 +310,7 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_FOERDER (ID_ADR, ZUWENDUNGSBESCHEID) VALUES (1, N'ZB-2026-7')")
         Dim file As String = IO.Path.Combine(_dir, "Bescheid.txt")
         IO.File.WriteAllText(file, "Bescheid 7")
-        Dim pick = VertragJobsTests.AnswerOpenDialog(file)
+        Dim pick = PickFile(file)
         Try
             Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc) AdrJobs3Tests.Click(uc, "bbiDocNeu"))
             Assert.Contains("IN-AD-03", shown)

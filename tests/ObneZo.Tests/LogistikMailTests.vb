@@ -261,7 +261,7 @@ Public Class LogistikMailTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
         Dim file As String = IO.Path.Combine(_dir, "Hochstand.kml")
         IO.File.WriteAllText(file, "<kml xmlns=""http://www.opengis.net/kml/2.2""><Placemark><Polygon><outerBoundaryIs><LinearRing><coordinates>7.85,47.99,0 7.86,47.99,0 7.86,48.0,0 7.85,47.99,0</coordinates></LinearRing></outerBoundaryIs></Polygon></Placemark></kml>")
-        Dim pick = VertragJobsTests.AnswerOpenDialog(file), shown As String = ""
+        Dim pick = PickFile(file), shown As String = ""
         Try
             InDialog(Of CalneRio.F_A_GTO_Map)(Sub(f)
                                                  ImportJobsTests.FocusNode(f, "FREIOBJEKTE_GTO_HOCHSTAND")

@@ -201,7 +201,7 @@ Public Class SettingsJobs5Tests
         IO.File.WriteAllText(file, "<kml xmlns=""http://www.opengis.net/kml/2.2""><Placemark><Polygon><outerBoundaryIs><LinearRing><coordinates>7.85,47.99,0 7.86,47.99,0 7.86,48.0,0 7.85,47.99,0</coordinates></LinearRing></outerBoundaryIs></Polygon></Placemark></kml>")
         Dim shown As String = ""
         Dim failure As New List(Of Exception)
-        Dim pick = VertragJobsTests.AnswerOpenDialog(file)
+        Dim pick = PickFile(file)
         Dim failures = InMainWindow(Function(f)
                                         Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
                                             Sub(d)

@@ -284,27 +284,11 @@ Public Class VertragJobsTests
         Assert.Equal("1|1|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_NACHWEIS, ID_T_GEMARKUNG, ID_USERS, ID_USERS_ANDERUNG FROM WPV_NACHWEIS_T_GEMARKUNG WHERE DATUM IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
-    ''' <summary>The next open dialog shown is answered with pFile, as its Open button leaves it (the timer returned is started).</summary>
-    Friend Shared Function AnswerOpenDialog(pFile As String) As Timer
-        Dim pick As New Timer With {.Interval = 200}
-        AddHandler pick.Tick, Sub()
-                                  Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                                  If d Is Nothing Then Exit Sub
-                                  pick.Stop()
-                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = BindingFlags.Instance Or BindingFlags.NonPublic
-                                  GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
-                                  GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
-                                  d.DialogResult = DialogResult.OK
-                              End Sub
-        pick.Start()
-        Return pick
-    End Function
-
     <Fact>
     Public Sub F_Waldpflegevertrag_DocumentsPage_AFilePickedIsStored()
         Dim file As String = Path.Combine(_dir, "Zaunplan.txt")
         IO.File.WriteAllText(file, "Zaun 120 m")
-        Dim pick = AnswerOpenDialog(file)
+        Dim pick = PickFile(file)
         Try
             InCareContract(Sub(f)
                                Page(f, "xtpWpvDokumente")
