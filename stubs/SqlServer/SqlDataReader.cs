@@ -4,6 +4,7 @@ using System.Collections;
 using System.Data;
 using System.Data.Common;
 using System.Collections.Generic;
+using System.Linq;
 using System.Text.RegularExpressions;
 using Mono.Data.Sqlite;
 
@@ -126,15 +127,8 @@ namespace Microsoft.Data.SqlClient
                 foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bCAST\s*\((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!))\s+AS\s+bit\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
                     _bits.Add(m.Groups[1].Value);
                 // ISNULL(table.column, 0) [AS] name has the column's type: a BIT column reads as bit (a bare column: of the first table after FROM).
-                string from = Regex.Match(_cmd.CommandText ?? "", @"\bFROM\s+(\w+)", RegexOptions.IgnoreCase).Groups[1].Value;
-                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bIFNULL\s*\(\s*(?:(\w+)\.)?(\w+)\s*,\s*[01]\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
-                    using (var q = _cmd.Connection.CreateCommand())
-                    {
-                        q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) = 'BIT'";
-                        q.Parameters.AddWithValue("@t", m.Groups[1].Success ? m.Groups[1].Value : from);
-                        q.Parameters.AddWithValue("@c", m.Groups[2].Value);
-                        if (q.ExecuteScalar() != null) _bits.Add(m.Groups[3].Value);
-                    }
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\bIFNULL\s*\(\s*((?:\w+\.)?\w+)\s*,\s*[01]\s*\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                    if (Declared(m.Groups[1].Value, "BIT")) _bits.Add(m.Groups[2].Value);
             }
             return _bits.Count > 0 && _r.GetFieldType(ordinal) == typeof(long) && _bits.Contains(_r.GetName(ordinal));
         }
@@ -146,23 +140,25 @@ namespace Microsoft.Data.SqlClient
             if (_dates == null)
             {
                 _dates = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
-                string text = _cmd.CommandText ?? "", from = Regex.Match(text, @"\bFROM\s+(\w+)", RegexOptions.IgnoreCase).Groups[1].Value;
-                foreach (Match m in Regex.Matches(text, @"\b(?:IFNULL|COALESCE)\s*\(((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
-                {
-                    bool all = true;
-                    foreach (string a in Regex.Replace(m.Groups[1].Value, @"\b(?:IFNULL|COALESCE)\s*\(|\)", "", RegexOptions.IgnoreCase).Split(','))
-                        using (var q = _cmd.Connection.CreateCommand())
-                        {
-                            Match c = Regex.Match(a, @"^\s*(?:(\w+)\.)?(\w+)\s*$");
-                            q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) LIKE '%DATE%'";
-                            q.Parameters.AddWithValue("@t", c.Groups[1].Success ? c.Groups[1].Value : from);
-                            q.Parameters.AddWithValue("@c", c.Groups[2].Value);
-                            all = all && c.Success && q.ExecuteScalar() != null;
-                        }
-                    if (all) _dates.Add(m.Groups[2].Value);
-                }
+                foreach (Match m in Regex.Matches(_cmd.CommandText ?? "", @"\b(?:IFNULL|COALESCE)\s*\(((?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\)\s*(?:AS\s+)?(\w+)", RegexOptions.IgnoreCase))
+                    if (Regex.Replace(m.Groups[1].Value, @"\b(?:IFNULL|COALESCE)\s*\(|\)", "", RegexOptions.IgnoreCase).Split(',').All(a => Declared(a, "%DATE%")))
+                        _dates.Add(m.Groups[2].Value);
             }
             return _dates.Count > 0 && string.IsNullOrEmpty(_r.GetDataTypeName(ordinal)) && _dates.Contains(_r.GetName(ordinal));
+        }
+        // Whether the column (table.column; a bare column: of the first table after FROM) is declared with a type LIKE pType.
+        private bool Declared(string pColumn, string pType)
+        {
+            Match c = Regex.Match(pColumn, @"^\s*(?:(\w+)\.)?(\w+)\s*$");
+            if (!c.Success) return false;
+            using (var q = _cmd.Connection.CreateCommand())
+            {
+                q.CommandText = "SELECT 1 FROM pragma_table_info(@t) WHERE name = @c COLLATE NOCASE AND upper(type) LIKE @p";
+                q.Parameters.AddWithValue("@t", c.Groups[1].Success ? c.Groups[1].Value : Regex.Match(_cmd.CommandText ?? "", @"\bFROM\s+(\w+)", RegexOptions.IgnoreCase).Groups[1].Value);
+                q.Parameters.AddWithValue("@c", c.Groups[2].Value);
+                q.Parameters.AddWithValue("@p", pType);
+                return q.ExecuteScalar() != null;
+            }
         }
         public override bool IsDBNull(int ordinal) => _r.IsDBNull(ordinal);
         public override DataTable GetSchemaTable() => _r.GetSchemaTable();
