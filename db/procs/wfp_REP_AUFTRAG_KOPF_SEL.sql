@@ -1,7 +1,10 @@
 -- wfp_REP_AUFTRAG_KOPF_SEL @ID_AUFTRAG_KOPF, @REP_TYPE: the work order's header for the order report (026 R_Auftrag,
 -- 020's module AUFTRAG): number, name, first processing date, the client's, invoice's and contact's addresses and the
--- internal person in charge; @REP_TYPE (the goods list's type) is read by wfp_REP_AUFTRAG_KOPF_WAREN_SEL alone.
+-- internal person in charge; KOPF_TEXT names the goods list's type @REP_TYPE as the order form's tab does (the caption
+-- "[KOPF_TEXT] zu Auftrag [NUMMER]").
 SELECT AUFTRAG_KOPF.ID, AUFTRAG_KOPF.NUMMER, AUFTRAG_KOPF.NAME, AUFTRAG_KOPF.DATUM_1_BEARBEITUNG, AUFTRAG_KOPF.RECH_SEND_ANSPP,
+       CASE @REP_TYPE WHEN 'KALKUL' THEN N'Kalkulation' WHEN 'ANGEBOT' THEN N'Angebot' WHEN 'BESTAT' THEN N'Bestätigung'
+                      WHEN 'ABNAHME' THEN N'Abnahme' END AS KOPF_TEXT,
        AG.NUMMER AS ADR_AUFTRAGGEBER_NUMMER, AG.FIRMA AS ADR_AUFTRAGGEBER_FIRMA,
        LTRIM(ISNULL(AG.VORNAME, '') + ' ' + ISNULL(AG.NAME, '')) AS ADR_AUFTRAGGEBER_NAME,
        AG.STRASSE AS ADR_AUFTRAGGEBER_STRASSE, LTRIM(ISNULL(AG.PLZ, '') + ' ' + ISNULL(AG.ORT, '')) AS ADR_AUFTRAGGEBER_ORT,

@@ -164,7 +164,7 @@ Public Class ObneZoReportsTests
 
         Assert.Equal(0, r.Item1)
         Dim lines = Saved(r.Item2)
-        Assert.Contains("A-77", lines)
+        Assert.Contains("Angebot zu Auftrag A-77", lines)
         Assert.Contains("Durchforstung Au", lines)
         Assert.Contains("Gemeinde Au", lines)
         Assert.Contains("1.250,00", lines)
