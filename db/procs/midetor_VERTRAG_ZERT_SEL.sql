@@ -1,6 +1,6 @@
--- midetor_VERTRAG_ZERT_SEL @ID_VERTRAG_KOPF: the contract's certificates (ucVertragZert_info): the kind, number, validity,
--- remark and state of each partner certificate, with the share the contract gives it.
-SELECT VERTRAG_ZERT.ID, T_ZERT_ART.KURZ AS T_ZERT_ARTKURZ, ADR_ZERT.NUMMER, ADR_ZERT.DAT_VON, ADR_ZERT.DAT_BIS,
+-- midetor_VERTRAG_ZERT_SEL @ID_VERTRAG_KOPF: the contract's certificates (ucVertragZert_info, ucVertragZert_edit): the kind, number, validity,
+-- remark and state of each partner certificate, with the share the contract gives it and the certificate the row names.
+SELECT VERTRAG_ZERT.ID, VERTRAG_ZERT.ID_ADR_ZERT, T_ZERT_ART.KURZ AS T_ZERT_ARTKURZ, T_ZERT_ART.LANG AS T_ZERT_ARTLANG, ADR_ZERT.NUMMER, ADR_ZERT.DAT_VON, ADR_ZERT.DAT_BIS,
        VERTRAG_ZERT.PROZENT, ADR_ZERT.BEMERKUNG, ADR_ZERT.UNZULASSIG
 FROM VERTRAG_ZERT
 LEFT JOIN ADR_ZERT ON ADR_ZERT.ID = VERTRAG_ZERT.ID_ADR_ZERT

@@ -121,6 +121,24 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Vertrag_Zert_DocOpen_WritesTheCertificatesStoredFileToTheTempFolder()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'500', N'Säge Nord')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ZERT_ART (KURZ, LANG) VALUES (N'PEFC', N'PEFC Kette')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_ZERT (ID_ADR, ID_T_ZERT_ART, NUMMER, DOKUMENT, DOKUMENT_FILE) VALUES (1, 1, N'Z-7', N'Zertifikat Z-7.txt', @F)",
+                                   DorlaVex.C_Data.ParBindVarBinary("F", Text.Encoding.UTF8.GetBytes("PEFC Z-7")))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_ZERT (ID_VERTRAG_KOPF, ID_ADR_ZERT, PROZENT) VALUES (1, 1, 100)")
+        ' The certificates' document maximized; its "open document" item on the listed certificate.
+        InContract(Sub(f)
+                       Dim dz = M(f, "docZert")
+                       Doc(dz, True)
+                       Click(dz.MaximizedControl, "bbiDocOpen")
+                       Doc(dz, False)
+                   End Sub)
+        Assert.Equal("PEFC Z-7", File.ReadAllText(Path.Combine(_dir, "Zertifikat Z-7.txt")))
+    End Sub
+
+    <Fact>
     Public Sub F_Vertrag_ArtPos_GoodsLineFromTheCatalogueSaved_IsListed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'20', 20, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
