@@ -251,7 +251,7 @@ Partial Public Class ucHabTabHabdaten
 		bbiAbbrechen.Enabled = Not bAllEnabled
 		bbiLoschen.Enabled = bbiBearbeiten.Enabled
 
-		rpgAktionen.Visible = (xtcHabdaten.SelectedTabPage.Name = xtpHab.Name)
+		rpgAktionen.Visible = (xtcHabdaten.SelectedTabPage.Name = xtpHab.Name Or xtcHabdaten.SelectedTabPage.Name = xtpHabZert.Name)
 
 
 		rpgDokumenten.Visible = (xtcHabdaten.SelectedTabPage.Name = xtpHolzDoc.Name)

@@ -470,6 +470,12 @@ Partial Public Class ucHabTabHabdaten
         AllMenuInVisible(e, Not bbiSpeichern.Enabled)
     End Sub
 
+    Private Sub gvHabZertEK_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvHabZertEK.CellValueChanged
+        If e.Column.FieldName <> "IS_CHANGED" Then
+            gvHabZertEK.SetRowCellValue(e.RowHandle, "IS_CHANGED", True)
+        End If
+    End Sub
+
 #End Region
 
 #End Region

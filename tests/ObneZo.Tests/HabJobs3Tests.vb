@@ -136,14 +136,8 @@ Public Class HabJobs3Tests
         Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
     End Sub
 
-    ''' <summary>
-    ''' A list with one entry whose forest owner has a permitted and a withdrawn certificate and whose customer (invoiced
-    ''' outgoing) has one more; pOpen opens the entry's form of type TF, pPage shows its entries' page, whose certificates
-    ''' are shown and its add item clicked; the first certificate offered is picked in the selection list. Returns the
-    ''' certificates offered, those shown after, the stored row, and the rows shown and stored once it is taken off again:
-    ''' "offered|shown|stored|left".
-    ''' </summary>
-    Private Function AddPurchaseCertificate(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pPage As Func(Of TF, Control)) As String
+    ''' <summary>Entry 1 of list 1; its forest owner holds certificates W-1 (not permitted) and W-2, its buyer K-1.</summary>
+    Private Shared Sub SeedEntryWithCertificates()
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 0), (N'KU', N'Kunde', N'KUNDE', 1)",
                        "INSERT INTO ADR (NUMMER, NAME) VALUES ('100', N'Huber Wald'), ('200', N'Säge Süd')",
@@ -156,6 +150,17 @@ Public Class HabJobs3Tests
                        "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR) VALUES (1, 1, 1), (1, 2, 2)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A list with one entry whose forest owner has a permitted and a withdrawn certificate and whose customer (invoiced
+    ''' outgoing) has one more; pOpen opens the entry's form of type TF, pPage shows its entries' page, whose certificates
+    ''' are shown and its add item clicked; the first certificate offered is picked in the selection list. Returns the
+    ''' certificates offered, those shown after, the stored row, and the rows shown and stored once it is taken off again:
+    ''' "offered|shown|stored|left".
+    ''' </summary>
+    Private Function AddPurchaseCertificate(Of TF As Form)(ByVal pOpen As Action(Of DevExpress.XtraBars.Ribbon.RibbonForm), ByVal pPage As Func(Of TF, Control)) As String
+        SeedEntryWithCertificates()
         Dim offered As String = "", shown As String = "", stored As String = "", left As String = ""
         Dim pick As New Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
@@ -200,6 +205,28 @@ Public Class HabJobs3Tests
                 xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
                 Return xtc.SelectedTabPage.Controls(0)
             End Function))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseCertificate_ShareEditedOnTheEntriesPage_Saved()
+        SeedEntryWithCertificates()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_ZERT_EK (ID_HAB, ID_ADR_ZERT, PROZENT) VALUES (1, 2, 60)")
+        ' The list's entries' page, its certificates shown, in edit mode: the share typed into the grid, then Speichern.
+        Dim shown As Boolean
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim page = xtc.SelectedTabPage.Controls(0)
+                Field(Of DevExpress.XtraTab.XtraTabControl)(page, "xtcHabdaten").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(page, "xtpHabZert")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(page, "bbiBearbeiten").PerformClick()
+                shown = Field(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup)(page, "rpgAktionen").Visible ' Speichern there
+                LogistikJobsTests.TypeInCell(Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(page, "gvHabZertEK"), 0, "PROZENT", "40")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(page, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.True(shown)
+        Assert.Equal("40 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT PROZENT, ISNULL(ID_USERS_ANDERUNG, 0) FROM HAB_ZERT_EK").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CDbl(v))))
     End Sub
 
     <Fact>
