@@ -9,6 +9,7 @@ Imports DorlaVex
 ''' USERS_TREEVIEW holds read/write per user (LESEN, SCHREIBEN). The substitute's represented user
 ''' counts when one is set. Without a row the forms' defaults apply: read yes, write no, and
 ''' no rights at all for LOSVORGABE (and, per user, the cockpit nodes).
+''' An empty key names no node (an address opened without its category): it makes nothing read-only.
 ''' </summary>
 Public Class C_Rights
 
@@ -17,7 +18,7 @@ Public Class C_Rights
     End Function
 
     Public Shared Function IsNodeReadOnly(ByVal pNode As String) As Boolean
-        Return Not (NodeRight(pNode, False) AndAlso NodeRight(pNode, True))
+        Return pNode <> "" AndAlso Not (NodeRight(pNode, False) AndAlso NodeRight(pNode, True))
     End Function
 
     Private Shared Function NodeRight(ByVal pNode As String, ByVal pWrite As Boolean) As Boolean
