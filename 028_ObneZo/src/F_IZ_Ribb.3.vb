@@ -56,7 +56,8 @@ Partial Public Class F_IZ_Ribb
 
         ' The group is hidden when none of its special buttons is shown.
         rpgSpecialAktionen.Visible = bbiAdr.Visibility = BarItemVisibility.Always Or bbiHab.Visibility = BarItemVisibility.Always Or
-                                     bbiKLRRefresh.Visibility = BarItemVisibility.Always Or bbiAufnahProt.Visibility = BarItemVisibility.Always
+                                     bbiKLRRefresh.Visibility = BarItemVisibility.Always Or bbiAufnahProt.Visibility = BarItemVisibility.Always Or
+                                     bbiEinfugen.Visibility = BarItemVisibility.Always Or bbiiStammLoschen.Visibility = BarItemVisibility.Always
     End Sub
     Public Function GetSelectedIDs() As String
         Dim strTag As String = tlIZ.FocusedNode.Tag

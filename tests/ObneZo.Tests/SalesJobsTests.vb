@@ -81,14 +81,16 @@ Public Class SalesJobsTests
     End Sub
 
     ''' <summary>The invoice node's Neu; pSteps on the wizard once shown. What fails is thrown with the messages shown.</summary>
-    ''' <summary>The list selection (F_IZ_Ribb), once shown: its first list's entries all added, then Weiter.</summary>
+    ''' <summary>The list selection (F_IZ_Ribb), once shown: its first list's entries all added, then Weiter; its ribbon drew both insert buttons.</summary>
     Private Shared Function AllOfTheListsFirstNode(pFailures As List(Of Exception)) As Timer
         Return LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
             Sub(z)
                 Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
                 tl.FocusedNode = tl.Nodes(0).Nodes(0)
+                Dim drawn = CType(LogistikJobsTests.M(z, "rcMain"), ToolStrip).Items.Cast(Of ToolStripItem)().Where(Function(i) i.Available).Select(Function(i) i.Text).ToList()
                 LogistikJobsTests.Click(z, "bbiEinfugenAlles")
                 LogistikJobsTests.Click(z, "bbiWeiter")
+                Assert.Subset(New HashSet(Of String)(drawn), New HashSet(Of String)({"bbiEinfugen", "bbiEinfugenAlles"}.Select(Function(n) CType(LogistikJobsTests.M(z, n), DevExpress.XtraBars.BarItem).Caption)))
             End Sub, pFailures)
     End Function
 
