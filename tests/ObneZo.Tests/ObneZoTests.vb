@@ -52,6 +52,7 @@ Public MustInherit Class FreshDatabaseTest
         DorlaVex.C_Data.CloseConnection()
         DorlaVex.C_Data.Instance(_connStr)
         ObtaTro.C_RepSharedData.CloseSqlConnection() ' the reports' and logistics' own connections still name an earlier test's database
+        ObtaTro.C_RepSharedData.SetConnectionString = _connStr ' as the program's start sets the reports' connection
         SoltaRo.C_LogistikDLL.CloseSqlConnection()
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Path.Combine(_dir, "messages.log"))
         ' Each test is a fresh start of the program: windows that earlier tests left in the window list don't count

@@ -296,6 +296,10 @@ Public Class SalesJobsTests
             LogistikJobsTests.Click(f, "bbiSpeichern")
         Finally
             f.Dispose()
+            ' The line's save asks SI-BE-01 (the stand-in answers Yes): the form closes and a fresh receipt form opens.
+            For Each n In Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().ToList()
+                n.Dispose()
+            Next
         End Try
         Dim shown = Messages()
         Assert.True(DorlaVex.C_Data.Table("SELECT ID FROM BELEGE").Rows.Count = 1, shown)
