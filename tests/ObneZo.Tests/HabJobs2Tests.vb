@@ -207,8 +207,6 @@ Public Class HabJobs2Tests
     <Fact>
     Public Sub SerialChange_BuyersPrint_WrittenForTheNoticesWithTimber_OneWithoutRefused()
         LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
-        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the report's data: this test's database
-        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
         Dim shown As Boolean
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()

@@ -136,7 +136,6 @@ Public Class PlanJobs2Tests
             "INSERT INTO ADR_ARB_LOHN_FERIENGUT (ID_ADR, DATUM_FERIEN, GUTHABEN, BEMERKUNG) VALUES (1, '2026-01-01', 200, N'Jahresguthaben')",
             "INSERT INTO SOLLSTUNDEN_KOPF (JAHR) VALUES (N'2026')",
             "INSERT INTO SOLLSTUNDEN (ID_SOLLSTUNDEN_KOPF, MONAT, STUNDEN) VALUES (1, N'3', N'176')")
-        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
         ' As the ribbon's report ARBEIT02 (monthly report) prints it for March 2026, the month not closed.
         Dim file As String = Path.Combine(_dir, "monat.txt")
         CylaRa.C_Reports.Get_R_LohnMitarbeiterMonth("", "1", New Date(2026, 3, 1), New Date(2026, 3, 31), False).ExportToText(file)

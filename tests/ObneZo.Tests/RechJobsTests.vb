@@ -15,8 +15,6 @@ Public Class RechJobsTests
         WfpLocCore.C_Loc.SetLanguage("DE")
         LanviVo.C_SharedData.ID_User = 1
         LanviVo.C_SharedData.ID_ACL = 1
-        ObtaTro.C_RepSharedData.CloseSqlConnection() ' the printed invoices' report data: this test's database
-        ObtaTro.C_RepSharedData.SetConnectionString = _connStr
     End Sub
 
     Private Shared Function M(o As Object, n As String) As Object
