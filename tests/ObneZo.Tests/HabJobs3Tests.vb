@@ -56,7 +56,7 @@ Public Class HabJobs3Tests
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                               If d Is Nothing Then Exit Sub
+                               If d Is Nothing OrElse ListingFolder(d) Then Exit Sub
                                t.Stop()
                                Dim s = Field(Of Object)(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
                                GetType(FileDialog).GetField("fileNames", flags).SetValue(s, New String() {target}) ' as its Save button leaves them

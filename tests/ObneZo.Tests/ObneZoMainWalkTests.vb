@@ -205,6 +205,7 @@ Public Class ObneZoMainWalkTests
                 Dim l As New List(Of String)
                 Dim closeOthers = Sub()
                                       For Each o In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot f AndAlso x.Visible AndAlso x.GetType.Name <> "WaitForm" AndAlso x.GetType IsNot GetType(Form)).ToList
+                                          If o.GetType.Name = "DialogForm" AndAlso FreshDatabaseTest.ListingFolder(o) Then Continue For
                                           If o.Modal Then o.DialogResult = DialogResult.Cancel Else o.Dispose()
                                       Next
                                   End Sub

@@ -62,12 +62,20 @@ Public MustInherit Class FreshDatabaseTest
         DirectCast(GetType(WfpLocCore.C_Loc).GetField("colMeldung", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Microsoft.VisualBasic.Collection).Clear()
     End Sub
 
+    ''' <summary>Whether the file dialog pDialog still lists its folder: Mono's listing thread ends with a call on the dialog, which must still stand.</summary>
+    Friend Shared Function ListingFolder(ByVal pDialog As Windows.Forms.Form) As Boolean
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim vfs = GetType(Windows.Forms.FileDialog).GetField("vfs", flags).GetValue(LogistikJobsTests.M(pDialog, "owner"))
+        Dim worker = TryCast(vfs.GetType().GetField("worker", flags).GetValue(vfs), Threading.Thread)
+        Return worker IsNot Nothing AndAlso worker.IsAlive
+    End Function
+
     ''' <summary>Answers the next open-file dialog with pFile, as its Open button leaves it (the caller disposes the timer).</summary>
     Protected Shared Function PickFile(pFile As String) As Windows.Forms.Timer
         Dim pick As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim d = Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                                  If d Is Nothing Then Exit Sub
+                                  If d Is Nothing OrElse ListingFolder(d) Then Exit Sub
                                   pick.Stop()
                                   Dim o = LogistikJobsTests.M(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
                                   GetType(Windows.Forms.FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
