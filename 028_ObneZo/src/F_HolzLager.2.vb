@@ -390,7 +390,7 @@ Partial Public Class F_HolzLager
         ' Stores the layouts of the same three grids that LoadFormDX restored on open.
         SaveFormDX(Me, {gcZugang, gcAbgang, gcInventurKopf})
         'Release Rec
-        If Not bolReadOnly Then LockOff("ID_T_LAGER", Id_HolzLager)
+        If Not bolReadOnly Then LockOff("ID_HOLZLAGER", Id_HolzLager)
 
         ' bolChange tells MDIFormClose whether a save ran during this form's lifetime.
         c_mdi.MDIFormClose(Handle, bolChange, 0)

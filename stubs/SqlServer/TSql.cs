@@ -224,6 +224,8 @@ namespace Microsoft.Data.SqlClient
             // check switched on or off: SQLite adds no constraint to a table made, and keys are not enforced here.
             s = Regex.Replace(s, @"\bALTER\s+TABLE\s+\w+\s+(WITH\s+(NO)?CHECK\s+)?ADD\s+CONSTRAINT\s+\w+\s+FOREIGN\s+KEY\s*\([^)]*\)\s*REFERENCES\s+\w+\s*\([^)]*\)", "", I);
             s = Regex.Replace(s, @"\bALTER\s+TABLE\s+\w+\s+(NO)?CHECK\s+CONSTRAINT\s+\w+", "", I);
+            // A column made nullable (ALTER TABLE t ALTER COLUMN c type NULL): SQLite's columns take any type, and null where no NOT NULL is.
+            s = Regex.Replace(s, @"\bALTER\s+TABLE\s+[\w""#]+\s+ALTER\s+COLUMN\s+\w+\s+\w+(\s*\([^)]*\))?\s+NULL\b", "", I);
             // NEWID(): a new GUID's text.
             s = Regex.Replace(s, @"\bNEWID\s*\(\s*\)", "(lower(hex(randomblob(4)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(2)) || '-' || hex(randomblob(6))))", I);
             // A number run into the keyword after it (ID = 1GROUP BY ...): T-SQL reads them as two tokens, SQLite needs a space.

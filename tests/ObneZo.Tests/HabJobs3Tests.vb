@@ -268,4 +268,47 @@ Public Class HabJobs3Tests
         Assert.Equal("1 2 1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT BM_KOPF_ID, POLTER_ID, NL_FERTIGMELDUNG_ID, NL_POLTER_ID FROM NL_BEREITSTELLUNG_POLTER WHERE DATUM_SYNC IS NOT NULL").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub TimberEntryForm_OpensAListWhoseEntryAnImportMade()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)")
+        ' The entry as the imports make it (midetor_HAB_INS, then its measures): its manual factor's flag left unwritten.
+        DorlaVex.C_Data.Table("midetor_HAB_INS", {DorlaVex.C_Data.ParBindInt32("ID_HAB_KOPF", 1), DorlaVex.C_Data.ParBindInt32("ID_USERS", 1), DorlaVex.C_Data.ParBindInt32("ID_USERS_ANDERUNG", 1)})
+        DorlaVex.C_Data.ExecuteSQL("UPDATE HAB SET NUMMER = N'1', ID_T_HABART = 1, STK = 3, MENGE = 12.5, KUBATUR = 12.5")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the piles' map control
+        Dim rows As Integer = -1
+        ' F_HAB opened modal as the delivery-note reconciliation opens a list.
+        Dim failure = InMain(Of Global.ObneZo.F_HAB)(Sub(main)
+                                                         Using fHab As New Global.ObneZo.F_HAB
+                                                             fHab.RunModal(1, False)
+                                                         End Using
+                                                     End Sub,
+                                                     Sub(f) rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvHabdaten").DataRowCount)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal(1, rows)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceData_OfTheList_OpenedFromItsHeaderPage_ShowsItsEntry()
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, UNZULASSIG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0)",
+                       "INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The list opened with the node's Bearbeiten; its header page's invoice data item.
+        Dim rows As Integer = -1
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiRechDefault").PerformClick()
+                Using r = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_Rech_Data)().Single()
+                    rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(r, "gvHabdaten").DataRowCount
+                    r.Close()
+                End Using
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal(1, rows)
+    End Sub
+
 End Class

@@ -349,6 +349,17 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM HOLZLAGER_FREE WHERE ID_HOLZLAGER = 1").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_HolzLager_OpenedFromItsNode_ItsLockReleasedOnClose()
+        Sql("INSERT INTO T_HOLZLAGERBEREICH (KURZ, UNZULASSIG) VALUES (N'Nord', 0)",
+            "INSERT INTO T_HOLZLAGERGRUPPE (KURZ, ID_T_HOLZLAGERBEREICH, UNZULASSIG) VALUES (N'Polterplatz', 1, 0)",
+            "INSERT INTO HOLZLAGER (ID_T_HOLZLAGERGRUPPE, NUMMER, ID_ACL) VALUES (1, N'HL-1', 1)")
+        Dim held As Integer
+        InForm(Of Global.ObneZo.F_HolzLager)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "HOLZLAGER_GRUPPE1", 1, False),
+                                             Sub(f) held = DorlaVex.C_Data.Table("SELECT ID FROM LOCK_USERS WHERE ID_HOLZLAGER = 1").Rows.Count)
+        Assert.Equal("1 0", held & " " & DorlaVex.C_Data.Table("SELECT ID FROM LOCK_USERS WHERE ID_HOLZLAGER = 1").Rows.Count)
+    End Sub
+
     ''' <summary>The subsidies node's Neu (c_mdiRun.RunF_Foerder with id 0): owner, term, organisation, category and grantor given.</summary>
     Private Sub InNewSubsidy(pNummer As String, pSteps As Action(Of Global.ObneZo.F_Foerder))
         Sql("INSERT INTO ADR (KURZ, NUMMER, KURZBEZEICHNUNG, UNZULASSIG) VALUES (N'WALD', N'700', N'Waldbesitz', 0)",
