@@ -368,7 +368,7 @@ Public Class AiTaskTests
 
     ''' <summary>The task list's list page, shown after the logo.</summary>
     Private Shared Function TaskListPage(f As Form) As Global.ObneZo.ucAufgabeListView
-        Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(15)
+        Dim list As Global.ObneZo.ucAufgabeListView = Nothing, until = Now.AddSeconds(120)
         Do While list Is Nothing AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(50)

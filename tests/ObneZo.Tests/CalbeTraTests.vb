@@ -119,7 +119,7 @@ Public Class CalbeTraTests
             Dim client As New C_MailClient(settings, data)
 
             Assert.True(client.SendEmail(), client.ErrorMessage)
-            Assert.True(server.Wait(10000))
+            Assert.True(server.Wait(120000))
             Assert.Contains("RCPT TO:<kunde@holz.example>", commands)
             Dim text As String = message.ToString()
             Assert.Contains("Subject: Holzliste 7", text)

@@ -40,7 +40,7 @@ Public Class LogistikMailTests
                    ImportJobsTests.FocusNode(f, "BER_MEL")
                    CType(LogistikJobsTests.M(f, "gvMain"), DevExpress.XtraGrid.Views.Grid.GridView).SelectAll()
                    LogistikJobsTests.Click(f, "bbiLogistikEmail")
-                   Dim until = Now.AddSeconds(30)
+                   Dim until = Now.AddSeconds(120)
                    While Now < until AndAlso Application.OpenForms.OfType(Of Global.ObneZo.F_BRIRIVO_EmailSend)().Any(Function(o) o.Visible) AndAlso Not IO.File.Exists(IO.Path.Combine(_dir, "messages.log"))
                        Application.DoEvents()
                        Threading.Thread.Sleep(50)

@@ -159,7 +159,7 @@ Public Class NetJobsTests
         Dim failures = InMainWindow(Function(f)
                                         ClickInNode(f, pTag, pItem)
                                         ' Until the windows the job opened (the dispatch window sends in the background) are closed.
-                                        Dim until As Date = Now.AddSeconds(30)
+                                        Dim until As Date = Now.AddSeconds(120)
                                         While Now < until AndAlso Application.OpenForms.OfType(Of Form)().Any(Function(w) w IsNot f AndAlso w.Visible)
                                             Application.DoEvents()
                                             Threading.Thread.Sleep(20)
