@@ -106,7 +106,7 @@ namespace BEVService
                     TcpClient client;
                     try { client = listener.AcceptTcpClient(); }
                     catch (Exception) { return; }
-                    ThreadPool.QueueUserWorkItem(_ => Connection(client, tls));
+                    new Thread(() => Connection(client, tls)) { IsBackground = true }.Start();
                 }
             }) { IsBackground = true, Name = "BEVService" }.Start();
         }

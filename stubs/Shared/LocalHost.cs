@@ -39,14 +39,14 @@ internal static class LocalHost
                 HttpListenerContext ctx;
                 try { ctx = listener.GetContext(); }
                 catch (Exception) { return; }
-                ThreadPool.QueueUserWorkItem(_ =>
+                new Thread(() =>
                 {
                     try { answer(ctx); }
                     catch (Exception ex)
                     {
                         try { Write(ctx.Response, 500, "text/plain; charset=utf-8", ex.Message); } catch (Exception) { }
                     }
-                });
+                }) { IsBackground = true }.Start();
             }
         }) { IsBackground = true, Name = url }.Start();
     }
