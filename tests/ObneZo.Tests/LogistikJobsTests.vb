@@ -240,6 +240,40 @@ Public Class LogistikJobsTests
         Assert.Equal(35D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM ANLIEFERBESTAETIGUNG").Rows(0)(0)))
     End Sub
 
+    ''' <summary>The lines of the print that the form's item pItem previews (the preview closed again).</summary>
+    Private Shared Function Printed(f As Form, pItem As String) As String()
+        Dim lines As String() = Nothing
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim p = Application.OpenForms.OfType(Of CylaRa.F_R_PrintRibb)().FirstOrDefault(Function(x) x.Visible)
+                                If p Is Nothing Then Exit Sub
+                                tm.Stop()
+                                lines = p.Report.DocumentLines.ToArray()
+                                p.Close()
+                            End Sub
+        tm.Start()
+        Try
+            Click(f, pItem)
+        Finally
+            tm.Dispose()
+        End Try
+        Return lines
+    End Function
+
+    <Fact>
+    Public Sub DeliveryConfirmationAndTransportOrder_Printed_ShowTheirQuantityAndTheSuppliersTown()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, PLZ, ORT) VALUES (N'10', N'Säge Nord', N'Säge Nord', N'79100', N'Freiburg')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, MENGE, ID_T_ME, ID_ACL_ORG, IST_VORLAGE) VALUES (N'DC-001', 40, 1, 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, ID_T_ME, ID_ADR_LIEFERANT, ID_ACL_ORG, IST_VORLAGE) VALUES (N'TA-001', 25, 1, 1, 1, 0)")
+        Dim dc As String() = Nothing, ta As String() = Nothing
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 1, Sub(f) dc = Printed(f, "bbiReportPreview"))
+        InNode(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF", 1, Sub(f) ta = Printed(f, "bbiReportPreview"))
+        Assert.Contains("40 fm", dc)
+        Assert.Contains("79100 Freiburg", ta)
+        Assert.Contains("25 fm", ta)
+    End Sub
+
     <Fact>
     Public Sub WoodReadyNotice_WithoutItsUnit_IsRefusedWithItsMessage()
         NumberFormat("LOGBER", "BM-XXX")

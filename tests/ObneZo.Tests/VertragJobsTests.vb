@@ -318,6 +318,39 @@ Public Class VertragJobsTests
         Assert.Equal("1|Zaunplan.txt|10|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_KOPF, DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS, ID_USERS_ANDERUNG FROM WPV_DOKUMENTE").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    ''' <summary>On the planning page's list pList, Neu (bbiAddData) opens the line dialog T; its fields (name|id|value) are filled
+    ''' and saved, then it is closed.</summary>
+    Private Shared Sub AddLine(Of T As Form)(f As Object, pList As String, pFields As String())
+        Dim failures As New List(Of Exception)
+        Page(f, "xtpWpvPlanung")
+        M(f, "xtcPlanungTables").SelectedTabPage = M(f, pList)
+        Using tm = LogistikJobs2Tests.OnDialog(Of T)(Sub(d)
+                                                         For Each fld In pFields.Select(Function(x) x.Split("|"c))
+                                                             If fld(1) <> "" Then M(d, fld(0)).ValueID = fld(1)
+                                                             M(d, fld(0)).Value = fld(2)
+                                                         Next
+                                                         Click(d, "bbiSpeichern")
+                                                     End Sub, failures)
+            Click(f, "bbiAddData")
+        End Using
+        If failures.Count > 0 Then Throw failures(0)
+    End Sub
+
+    <Fact>
+    Public Sub F_Waldpflegevertrag_PlansMaterialAndSortLines_AddedInTheirDialogs_Listed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, BEZEICHNUNG) VALUES (N'100', N'Forstpflanzen', N'Fichte 3j')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSM_HAG_WPV (KURZ, LANG) VALUES (N'NH', N'Nadelholz')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSM_HSG_WPV (KURZ, LANG) VALUES (N'L', N'Langholz')")
+        InCareContract(Sub(f)
+                           AddLine(Of CalneRio.F_WPV_Material)(f, "xtpPlanMaterial", {"uchArtikel|1|100", "ucnMenge||3", "ucnEKPreis||2"})
+                           AddLine(Of CalneRio.F_WPV_Sortiment)(f, "xtpPlanSort", {"uchHaGr|1|NH", "uchHsGr|1|L", "ucnMenge||4"})
+                           Dim mat = CType(M(f, "gcMaterial"), DevExpress.XtraGrid.GridControl).DataSource.Rows(0), srt = CType(M(f, "gcSort"), DevExpress.XtraGrid.GridControl).DataSource.Rows(0)
+                           Assert.Equal("100|6|NH|L", String.Join("|", mat("WARENKATALOG_NUMMER"), CDec(mat("EK_KOSTEN")).ToString("0"), srt("HAG_KURZ"), srt("HSG_KURZ")))
+                       End Sub)
+        Assert.Equal("1|1|3", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_PLAN, ID_WARENKATALOG, CAST(MENGE AS INT) FROM WPV_PLAN_MATERIAL").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|1|1|4", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_PLAN, ID_TSM_HAG_WPV, ID_TSM_HSG_WPV, CAST(MENGE AS INT) FROM WPV_PLAN_SORTIMENT").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
     <Fact>
     Public Sub WALDPFLEGEVERTRAGE_Loschen_DeletesTheContractWithItsPlansAndProofs()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER) VALUES (N'W-1')")
