@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds the whole solution and runs the tests under Mono (windows under Xvfb), the test classes split into up to four
+# Builds the whole solution and runs the tests under Mono (windows under Xvfb), the test classes split into four
 # groups that run side by side, each in its own process and on its own display.
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -7,7 +7,7 @@ export MONO_IOMAP=all
 dotnet build ObneZo.slnx -c Release -v q -nologo -clp:ErrorsOnly
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 out=tests/ObneZo.Tests/bin/Release
-groups=$(nproc); [ "$groups" -gt 4 ] && groups=4
+groups=4
 rm -f TestResults*.xml TestResults*.log
 # The classes that hold tests, in file order, dealt round the groups.
 mapfile -t classes < <(python3 - <<'PY'
