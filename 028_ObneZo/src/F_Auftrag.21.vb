@@ -366,15 +366,15 @@ Partial Public Class F_Auftrag
     Private Sub bbiAdd_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAdd.ItemClick
 
         Dim strSql As String = "SELECT ANGEBOT_KOPF.ID" &
-                         ",T_KAT_ADRESS.BEZEICHNUNG_ANGEBOT '" & ColString("727") & "'" &
-                         ", ANGEBOT_KOPF.NUMMER '" & ColString("1920") & "'" &
-                         ", ANGEBOT_KOPF.DATUM_RECH '" & ColString("1919") & "'" &
-                         ", ANGEBOT_KOPF.DATUM_VON '" & ColString("1921") & "'" &
-                         ", ANGEBOT_KOPF.DATUM_BIS '" & ColString("1922") & "'" &
-                         ", T_ANGEBOTSTATUS.LANG '" & ColString("1923") & "'" &
-                         ", T_RECHNUNGSART.LANG '" & ColString("1918") & "'" &
-                         ", ADR.KURZBEZEICHNUNG '" & ColString("1911") & "'" &
-                         ", ANGEBOT_KOPF.NETTOPREIS_ABSCHLAG '" & ColString("1915") & "'" &
+                         ",T_KAT_ADRESS.BEZEICHNUNG_ANGEBOT '" & colString2("727") & "'" &
+                         ", ANGEBOT_KOPF.NUMMER '" & colString2("1920") & "'" &
+                         ", ANGEBOT_KOPF.DATUM_RECH '" & colString2("1919") & "'" &
+                         ", ANGEBOT_KOPF.DATUM_VON '" & colString2("1921") & "'" &
+                         ", ANGEBOT_KOPF.DATUM_BIS '" & colString2("1922") & "'" &
+                         ", T_ANGEBOTSTATUS.LANG '" & colString2("1923") & "'" &
+                         ", T_RECHNUNGSART.LANG '" & colString2("1918") & "'" &
+                         ", ADR.KURZBEZEICHNUNG '" & colString2("1911") & "'" &
+                         ", ANGEBOT_KOPF.NETTOPREIS_ABSCHLAG '" & colString2("1915") & "'" &
                          " FROM ANGEBOT_KOPF " &
                          " LEFT JOIN ACL ON ACL.ID = ANGEBOT_KOPF.ID_ACL" &
                          " LEFT JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = ANGEBOT_KOPF.ID_T_KAT_ADRESS  " &

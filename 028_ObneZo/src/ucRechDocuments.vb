@@ -255,7 +255,7 @@ Public Class ucRechDocuments
             ' Document Name
             Dim tblRech As DataTable = C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & Id_Kopf)
             If tblRech.Rows.Count > 0 Then
-                Me.ucDocRechnung.docName = tblRech.Rows(0)("NUMMER")
+                Me.ucDocRechnung.docName = tblRech.Rows(0)("NUMMER").ToString
             End If
             tblRech = Nothing
 
@@ -290,7 +290,7 @@ Public Class ucRechDocuments
             ' Document Name
             Dim tblRech As DataTable = C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & Id_Kopf)
             If tblRech.Rows.Count > 0 Then
-                Me.ucDocLieferschein.docName = tblRech.Rows(0)("NUMMER")
+                Me.ucDocLieferschein.docName = tblRech.Rows(0)("NUMMER").ToString
             End If
             tblRech = Nothing
 

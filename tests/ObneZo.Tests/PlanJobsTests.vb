@@ -163,6 +163,30 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Auftrag_OffersPage_AnOfferPickedInTheList_IsLinkedToTheOrder()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG, ZEITERFASSUNG) VALUES (N'A-1', N'Zaun setzen', 1, 1, 1)",
+            "INSERT INTO AUFTRAG_KOPF_FREE (ID_AUFTRAG_KOPF) VALUES (1)",
+            "INSERT INTO ANGEBOT_KOPF (ID_ACL, NUMMER) VALUES (1, N'AN-1')")
+        ' The order opened with the node's Bearbeiten; on its offers page the add item, the open offer clicked in the list, OK.
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible)
+                                  If h Is Nothing Then Exit Sub
+                                  pick.Stop()
+                                  CType(M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView).SelectRow(0)
+                                  CType(M(h, "bOK"), Button).PerformClick()
+                              End Sub
+        pick.Start()
+        InForm(Of Global.ObneZo.F_Auftrag)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "AUFTRAGE", 1, False),
+                                           Sub(f)
+                                               M(f, "xtcAuftrag").SelectedTabPage = M(f, "xtpAngegote")
+                                               Click(f, "bbiAdd")
+                                           End Sub)
+        pick.Dispose()
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT ID_AUFTRAG_KOPF FROM ANGEBOT_KOPF").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub F_Auftrag_NumberOfAnotherOrder_IsRefused()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'alt')")
         InNewOrder(1, Sub(f)

@@ -164,6 +164,27 @@ Public Class RechJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM RECH_WAREN").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_Rech_ProofPrintThenDeliveryNote_OfAnInvoiceNotYetNumbered_ListsTheOrdersTimeRecord()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar ' the prints' folder, as the start sets it
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                ' Worker Huber's hours on order A-7, taken on as the invoice's goods line.
+                For Each q In {"INSERT INTO ADR (NUMMER, NAME, KURZBEZEICHNUNG) VALUES (N'501', N'Huber', N'Huber')",
+                               "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'Zaun setzen')",
+                               "INSERT INTO RECH_WAREN (ID_RECH_KOPF, BEZEICHNUNG, MENGE, PREIS_EINH) VALUES (1, N'Zaunbau', 6, 40)",
+                               "INSERT INTO ZEIT_ERFASSUNG (ID_ADR_ARB, ID_AUFTRAG_KOPF, ID_RECH_WAREN, DATUM_BUCHUNG, MENGE) VALUES (2, 1, 1, '2026-03-02', 6)"}
+                    DorlaVex.C_Data.ExecuteSQL(q)
+                Next
+                Click(f, "bbiAusdruckProbe")
+                Click(f, "bbiLieferschein")
+            End Sub)
+        Dim d = DorlaVex.C_Data.Table("SELECT RECH_DOKUMENT_FILE, LIEFER_DOKUMENT_FILE FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 1").Rows(0)
+        Dim printed = SettingsJobsTests.PdfText(CType(d(1), Byte()))
+        Assert.True(Not IsDBNull(d(0)) AndAlso printed.Contains("Zaun setzen") AndAlso printed.Contains("Huber"), printed)
+    End Sub
+
     ''' <summary>A new receipt from the BELEGE node's Neu (numbers typed by hand), pSteps run on it once shown.</summary>
     Private Sub InNewReceipt(pSteps As Action(Of Global.ObneZo.F_Belege))
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_NR (MODUL, MANUELL, STANDART) VALUES (N'BELEG', 1, 1)")

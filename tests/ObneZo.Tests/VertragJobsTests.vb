@@ -121,6 +121,26 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Vertrag_Header_Maximized_ShowsItsOrganisationAndOrder_AndSavesItsRemark()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'Zaun setzen')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_WAEHRUNG (KURZ, LANG) VALUES (N'EUR', N'Euro')")
+        InContract(Sub(f)
+                       DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET ID_ACL_ORG = 1, ID_AUFTRAG_KOPF = 1, ID_T_WAEHRUNG = 1, DATUM_VERTRAG = '2026-03-02'")
+                       ' The header's document maximized: its edit shows the stored header; a remark typed and saved.
+                       Dim dk = M(f, "docVertragKopf")
+                       Doc(dk, True)
+                       Dim uk = dk.MaximizedControl
+                       Assert.Equal("ZENTRALE|A-7|Zaun setzen|EUR", M(uk, "uchACLorg").Value & "|" & M(uk, "uchAuftrag").Value & "|" & M(uk, "uchAuftrag").ValueLong & "|" & M(uk, "uchWahrung").Value)
+                       Click(uk, "bbiBearbeiten")
+                       M(uk, "ucrBemerkungIntern").Value = "Abfuhr bis Mai"
+                       Click(uk, "bbiSpeichern")
+                       Doc(dk, False)
+                   End Sub)
+        ' Saved with the remark; its invoice kind, none chosen, stays empty.
+        Assert.Equal("Abfuhr bis Mai|", String.Join("|", DorlaVex.C_Data.Table("SELECT BEMERKUNG_INTERN, ID_T_RECHNUNGSART FROM VERTRAG_KOPF").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub F_Vertrag_Zert_DocOpen_WritesTheCertificatesStoredFileToTheTempFolder()
         LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'500', N'Säge Nord')")
