@@ -87,7 +87,7 @@ Partial Public Class ucAdrTabGemarkung
         AddHandler ActionClass.ActionAfterAddonExecuted, AddressOf kc
 
         'COLLECTION MIT LOCAL STRING ERZEUGEN
-        colString = C_Loc.LoadColString(2, "6,165,324,325,328,329,330,366,616,617,618,619,922,923,924,925,611,2930,2931,3177", "")
+        colString = C_Loc.LoadColString(2, "6,23,165,324,325,328,329,330,366,616,617,618,619,922,923,924,925,611,2930,2931,3177", "")
         bbiNeu.Hint = colString("328")
         bbiLoschen.Hint = colString("328")
         C_Adr.RefreshEingabePlicht(IdAdr, frmParameter.AdrKatTyp, Me)

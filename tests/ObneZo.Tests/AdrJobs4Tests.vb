@@ -229,6 +229,41 @@ Public Class AdrJobs4Tests
     End Sub
 
     <Fact>
+    Public Sub DistrictsTab_PrintPreview_ShowsTheDistricts()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_ADR_WB, ID_T_GEMARKUNG, ANTEIL) VALUES (1, 1, 40)")
+        Dim preview As String = "", failure As New List(Of Exception)
+        Dim shown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
+                                                           Using tm = LogistikJobs2Tests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(Sub(d) preview = AdrJobs3Tests.Field(Of TextBox)(d, "Box").Text, failure)
+                                                               AdrJobs3Tests.Click(uc, "bbiPrintPreview")
+                                                           End Using
+                                                       End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Empty(failure)
+        Assert.Contains("Waldau", preview)
+    End Sub
+
+    <Fact>
+    Public Sub WageTab_Info_ListsCreatorAndDatesOfTheWageRecord()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'MA', N'Mitarbeiter', N'ARBEI')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_ARB_LOHN (ID_ADR, ID_USERS, DATUM) VALUES (1, 1, '2026-03-04 05:06:07')")
+        Dim info As String = "", failure As New List(Of Exception)
+        Dim shown = InTab(CalneRio.C_Adr.TabLohn, Sub(uc)
+                                                      Using tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_DetailInfo)(Sub(w)
+                                                                                                                          Dim dt = CType(AdrJobs3Tests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(w, "vgcDetail").DataSource, DataTable)
+                                                                                                                          info = String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.Caption & "=" & dt.Rows(0)(c).ToString))
+                                                                                                                      End Sub, failure)
+                                                          AdrJobs3Tests.Click(uc, "bbiInfo")
+                                                      End Using
+                                                  End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Empty(failure)
+        Assert.Equal("USER_KURZ=ADMIN|DATUM=04.03.2026 05:06:07|USER_AND_KURZ=|DATUM_ANDERUNG=", info)
+    End Sub
+
+    <Fact>
     Public Sub EudrTab_AccessSavedAndShownAgain()
         Dim shownAgain As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
