@@ -103,6 +103,35 @@ Public Class SettingsJobs5Tests
     End Sub
 
     <Fact>
+    Public Sub OrganisationUnit_ANewCentralUnitSavedFromTheTablesNode()
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_ACL)(
+                                            Sub(d)
+                                                Using tn = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_ACL_NEW)(
+                                                    Sub(n)
+                                                        n.Controls.Find("txtACL", True)(0).Text = "0200"
+                                                        n.Controls.Find("txtKurz", True)(0).Text = "NORD"
+                                                        n.Controls.Find("txtLang", True)(0).Text = "Nord"
+                                                        CType(n.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                                    End Sub, failure)
+                                                    AdrJobs3Tests.Click(d, "bbiNeuZentrale")
+                                                End Using
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "TABELLE", 43, False) ' the organisation units' row of the tables node
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Equal("NORD|0200|Nord|2", DorlaVex.C_Data.Table("SELECT KURZ || '|' || ACL || '|' || LANG || '|' || ID_ACL_1 FROM ACL WHERE ID = 2").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub Skin_ChosenInTheAppearanceMenu_IsStoredForTheUser()
         Dim skinBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName
         Dim paletteBefore = DevExpress.LookAndFeel.UserLookAndFeel.Default.PaletteName
