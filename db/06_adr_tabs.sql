@@ -50,7 +50,7 @@ CREATE TABLE ADR_ZERT (
     LOGO VARBINARY(MAX) NULL
 )
 GO
--- Report texts of an address (017 F_Adr_BerichtInfo.Run): RTF.
+-- Report texts of an address (017 F_Adr_BerichtInfo.Run): RTF; midetor_ADR_SEL and wfp_REP_ADR_SEL give them as RTF_BERICHTINFO*.
 ALTER TABLE ADR ADD ACL_ORG_BERICHTINFO NVARCHAR(MAX) NULL
 GO
 ALTER TABLE ADR ADD ACL_ORG_BERICHTINFO_KOPF NVARCHAR(MAX) NULL

@@ -1,7 +1,9 @@
 -- wfp_REP_ADR_SEL @ID_ADRs, @ID_KLEINKUNDE_VERM: the addresses whose IDs are in @ID_ADRs (a comma list or one ID,
--- also with a leading 0) for a report's letterhead; @ID_KLEINKUNDE_VERM (small customers) is not used here.
+-- also with a leading 0) for a report's letterhead, with the address's report text as RTF_BERICHTINFO;
+-- @ID_KLEINKUNDE_VERM (small customers) is not used here.
 SELECT ADR.ID, ADR.KURZ AS KURZBEZEICHNUNG, ADR.NUMMER, ADR.ANREDE, ADR.FIRMA, ADR.VORNAME, ADR.NAME, ADR.STRASSE,
-       ADR.PLZ, ADR.ORT, ADR.LAND AS T_NATIONENLANG,
+       ADR.PLZ, ADR.ORT, ADR.LAND AS T_NATIONENLANG, ADR.TELEFON, ADR.TELEFAX, ADR.MOBIL, ADR.EMAIL, ADR.INTERNET,
+       ADR.STEUERNUMMER, ADR.UID_NUMMER, ADR.ACL_ORG_BERICHTINFO AS RTF_BERICHTINFO,
        ISNULL(ADR.FIRMA, '') + ', ' + ISNULL(ADR.STRASSE, '') + ', ' + ISNULL(ADR.PLZ, '') + ' ' + ISNULL(ADR.ORT, '') AS FULL_ADR,
        ISNULL(ADR.FIRMA, '') + ' ' + ISNULL(ADR.STRASSE, '') + ' ' + ISNULL(ADR.PLZ, '') + ' ' + ISNULL(ADR.ORT, '') AS ADRESSE
 FROM ADR

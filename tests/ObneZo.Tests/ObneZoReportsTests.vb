@@ -152,8 +152,13 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
-    Public Sub Pnrx_WorkOrder_SavesTheOrderWithTheGoodsOfItsType()
+    Public Sub Pnrx_WorkOrder_SavesTheOrderWithTheGoodsOfItsTypeUnderTheOrganisationsLetterhead()
         Exec("INSERT INTO ADR (KURZ, FIRMA, STRASSE, PLZ, ORT) VALUES (N'GEM', N'Gemeinde Au', N'Platz 1', N'6874', N'Au')")
+        ' The organisation's address with its report text, kept as the address form's report text dialog keeps it.
+        Using box As New System.Windows.Forms.RichTextBox With {.Text = "Forstbetrieb Waldhof - Briefkopf"}
+            Exec("INSERT INTO ADR (KURZ, FIRMA, ACL_ORG_BERICHTINFO) VALUES (N'ORG', N'Forstbetrieb Waldhof', N'" & box.Rtf & "')")
+        End Using
+        Exec("UPDATE ACL SET ID_ADR = 2 WHERE ID = 1")
         Exec("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ADR_AUFTRAGGEBER, ID_ACL) VALUES (N'A-77', N'Durchforstung Au', 1, 1)")
         Exec("INSERT INTO AUFTRAG_KOPF_WAREN (ID_AUFTRAG_KOPF, TYP, NETTOPREIS) VALUES (1, N'ANGEBOT', 1250)")
         Exec("INSERT INTO AUFTRAG_KOPF_WAREN (ID_AUFTRAG_KOPF, TYP, NETTOPREIS) VALUES (1, N'KALKUL', 999)")
@@ -167,6 +172,7 @@ Public Class ObneZoReportsTests
         Assert.Contains("Angebot zu Auftrag A-77", lines)
         Assert.Contains("Durchforstung Au", lines)
         Assert.Contains("Gemeinde Au", lines)
+        Assert.Contains("Forstbetrieb Waldhof - Briefkopf", lines)
         Assert.Contains("1.250,00", lines)
         ' The goods rows of the offer only (C_R_Auftrag.GenTabrowWaren).
         Assert.Contains("12,500", lines)
