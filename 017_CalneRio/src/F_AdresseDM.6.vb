@@ -88,7 +88,7 @@ Partial Public Class F_AdresseDM
         Dim f As New F_OutlookImport
         f.Run(IdAdr)
         f.Dispose()
-        objJournal = New ucAdrVerticalGrid(dtJournal)   'Initialisierung des Userconbrols
+        RefreshData(docJournal, 0)
     End Sub
 
     Private Sub bbiClose_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiClose.ItemClick

@@ -171,6 +171,44 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
+    Public Sub OutlookImport_FromTheAddressQuickView_ItsJournalShowsTheMail()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'huber@wald.de')")
+        Dim store = Path.Combine(_dir, "outlook")
+        Directory.CreateDirectory(Path.Combine(store, "Inbox"))
+        File.WriteAllText(Path.Combine(store, "Inbox", "huber.eml"), "From: huber@wald.de" & vbCrLf & "Subject: Holzliste" & vbCrLf & "Date: " & MimeKit.Utils.DateUtils.FormatDate(Now.AddHours(-1)) & vbCrLf & vbCrLf & "Anbei." & vbCrLf)
+        Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", store)
+        Dim rows As Integer = -1
+        ' The quick view's import item; in the import dialog the inbox is chosen and the address's mails imported.
+        Using OnForm("F_OutlookImport", Sub(w)
+                                            Try
+                                                Dim tl = CType(w.Controls.Find("tlOutlook", True).Single(), DevExpress.XtraTreeList.TreeList)
+                                                tl.FocusedNode = tl.FindNodes(Function(n) "INBOX".Equals(n.Tag)).Single()
+                                                CType(w.Controls.Find("uccOhnePrufung", True).Single().Controls.Find("cbValue", True).Single(), CheckBox).Checked = False
+                                                AdrJobs3Tests.Click(w, "bbiImport")
+                                            Catch ex As Exception
+                                                _failure = ex
+                                            End Try
+                                            w.Close()
+                                        End Sub)
+            Try
+                Assert.Empty(InMainWindow(Function(f)
+                                 ClickInNode(f, "ADR_ALL", "bbiBearbeitenQuick")
+                                 Dim dm = Application.OpenForms.OfType(Of CalneRio.F_AdresseDM)().Single()
+                                 AdrJobs3Tests.Click(dm, "bbiEmailImport")
+                                 Dim journal = AdrJobs3Tests.Field(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dm, "docJournal").Control
+                                 rows = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(journal, "vgc").DataSource, DataTable).Rows.Count
+                                 dm.Close()
+                                 Return New List(Of String)
+                             End Function))
+            Finally
+                Environment.SetEnvironmentVariable("OBNEZO_OUTLOOK_DIR", Nothing)
+            End Try
+        End Using
+        If _failure IsNot Nothing Then Throw New Exception("in the import dialog", _failure)
+        Assert.Equal(1, rows)
+    End Sub
+
+    <Fact>
     Public Sub A5_MailToTheSelectedAddresses_GoesThroughTheSmtpAccountOfTheSettings()
         MailAccount("USER")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example'), (N'OHNE', N'Ohne', N'Ohne', N''), (N'MAIER', N'Maier', N'Maier', N'maier@holz.example')")
