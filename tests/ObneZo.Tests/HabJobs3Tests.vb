@@ -53,17 +53,7 @@ Public Class HabJobs3Tests
     Public Sub PileMap_Export_WritesTheMapToTheChosenFile()
         ' The save dialog answered with a file in the test's folder (Mono's own Save button first checks its start folder, a Desktop folder this machine lacks).
         Dim target As String = Path.Combine(_dir, "Polter Karte.png")
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                               If d Is Nothing OrElse ListingFolder(d) Then Exit Sub
-                               t.Stop()
-                               Dim s = Field(Of Object)(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                               GetType(FileDialog).GetField("fileNames", flags).SetValue(s, New String() {target}) ' as its Save button leaves them
-                               GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(s, True)
-                               d.DialogResult = DialogResult.OK
-                           End Sub
-        t.Start()
+        Dim t = PickFile(target)
         Dim failure = OnPileMap(Sub(f) Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiExportMap").PerformClick())
         t.Dispose()
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)

@@ -70,17 +70,22 @@ Public MustInherit Class FreshDatabaseTest
         Return worker IsNot Nothing AndAlso worker.IsAlive
     End Function
 
-    ''' <summary>Answers the next open-file dialog with pFile, as its Open button leaves it (the caller disposes the timer).</summary>
+    ''' <summary>Answers the file dialog pDialog with pFile, as its Open or Save button leaves it, once it has listed its folder; False while it still lists.</summary>
+    Friend Shared Function AnswerFileDialog(ByVal pDialog As Windows.Forms.Form, ByVal pFile As String) As Boolean
+        If ListingFolder(pDialog) Then Return False
+        Dim o = LogistikJobsTests.M(pDialog, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        GetType(Windows.Forms.FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
+        GetType(Windows.Forms.FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
+        pDialog.DialogResult = Windows.Forms.DialogResult.OK
+        Return True
+    End Function
+
+    ''' <summary>Answers the next file dialog with pFile, as its Open or Save button leaves it (the caller disposes the timer).</summary>
     Protected Shared Function PickFile(pFile As String) As Windows.Forms.Timer
         Dim pick As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler pick.Tick, Sub()
                                   Dim d = Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                                  If d Is Nothing OrElse ListingFolder(d) Then Exit Sub
-                                  pick.Stop()
-                                  Dim o = LogistikJobsTests.M(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                  GetType(Windows.Forms.FileDialog).GetField("fileNames", flags).SetValue(o, New String() {pFile})
-                                  GetType(Windows.Forms.FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
-                                  d.DialogResult = Windows.Forms.DialogResult.OK
+                                  If d IsNot Nothing AndAlso AnswerFileDialog(d, pFile) Then pick.Stop()
                               End Sub
         pick.Start()
         Return pick

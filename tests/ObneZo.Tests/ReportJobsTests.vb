@@ -70,13 +70,8 @@ Public Class ReportJobsTests
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(w) w.Visible AndAlso w.GetType().Name = "DialogForm")
-                               If d IsNot Nothing AndAlso FreshDatabaseTest.ListingFolder(d) Then Exit Sub
                                If d IsNot Nothing Then ' the save dialog, answered with the test's file as its Save button leaves it
-                                   Dim o = LogistikJobsTests.M(d, "owner"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                   GetType(FileDialog).GetField("fileNames", flags).SetValue(o, New String() {target})
-                                   GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(o, True)
-                                   d.DialogResult = DialogResult.OK
-                                   stage = "saved"
+                                   If FreshDatabaseTest.AnswerFileDialog(d, target) Then stage = "saved"
                                    Exit Sub
                                End If
                                Dim designer = Application.OpenForms.OfType(Of DevExpress.XtraReports.UserDesigner.XRDesignRibbonForm)().FirstOrDefault(Function(w) w.Visible)

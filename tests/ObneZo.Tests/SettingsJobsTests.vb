@@ -538,26 +538,22 @@ Public Class SettingsJobsTests
         Assert.Equal("Kiefer", DorlaVex.C_Data.Table("SELECT LANG FROM T_HOLZART WHERE KURZ = N'KI'").Rows.Cast(Of DataRow).Single()(0).ToString)
     End Sub
 
-    ''' <summary>Opens node pNode's table form, adds a row with Neu (number 7, short name pKurz) and saves it; returns the messages shown.</summary>
-    Private Function NewTableRow(Of T As Form)(ByVal pNode As String, ByVal pNummer As String, ByVal pKurz As String) As String
+    <Fact>
+    Public Sub MasterTable_Unit_NewOneSavedFromItsNode_WithItsUser()
+        ' The units' form opened from its node; a unit added with Neu and saved.
         Dim shown As String = ""
-        Dim failure = OnForm(Of T)(
-            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, pNode, False),
+        Dim failure = OnForm(Of CalneRio.F_A_T_ME)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "T_ME", False),
             Sub(f)
                 Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick()
-                Field(Of Object)(f, pNummer).Value = "7"
-                Field(Of Object)(f, "uctKurz").Value = pKurz
-                Field(Of Object)(f, "uctLang").Value = pKurz & " lang"
+                Field(Of Object)(f, "uctNummer").Value = "7"
+                Field(Of Object)(f, "uctKurz").Value = "KG"
+                Field(Of Object)(f, "uctLang").Value = "KG lang"
                 Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
                 shown = Messages()
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the form", failure)
-        Return shown
-    End Function
-
-    <Fact>
-    Public Sub MasterTable_Unit_NewOneSavedFromItsNode_WithItsUser()
-        Assert.Equal("", NewTableRow(Of CalneRio.F_A_T_ME)("T_ME", "uctNummer", "KG"))
+        Assert.Equal("", shown)
         Assert.Equal("1", DorlaVex.C_Data.Table("SELECT ID_USERS FROM T_ME WHERE KURZ = N'KG'").Rows(0)(0).ToString)
     End Sub
 
