@@ -65,6 +65,7 @@ Public Class F_MailNew
         _mailData.MailCC = txtCc.Text
         _mailData.MailSubject = txtSubject.Text
         _mailData.MailBody = txtBody.Text
+        _mailData.MailBodyView = Nothing
         If _smtpConfig Is Nothing OrElse Not _smtpConfig.ValidData() Then
             ErrorMsg = If(_smtpConfig Is Nothing, "Keine E-Mail-Einstellungen.", _smtpConfig.ErrorMessage)
             C_MssgBox.ucMssgBox(ErrorMsg, ucMssgBoxTyp.Information, "", "")

@@ -138,12 +138,13 @@ Public Class NetJobsTests
         Throw New Exception("no node " & pTag)
     End Sub
 
-    ''' <summary>The mail dialog (F_MailNew), once shown, gets pSubject (and pTo, unless Nothing) and is sent.</summary>
-    Private Function MailDialog(ByVal pTo As String, ByVal pSubject As String) As Timer
+    ''' <summary>The mail dialog (F_MailNew), once shown, gets pSubject (and pTo and pBody, unless Nothing) and is sent.</summary>
+    Private Function MailDialog(ByVal pTo As String, ByVal pSubject As String, Optional ByVal pBody As String = Nothing) As Timer
         Return OnForm("F_MailNew", Sub(w)
                                        Try
                                            If pTo IsNot Nothing Then DirectCast(Member(w, "txtTo"), TextBox).Text = pTo
                                            DirectCast(Member(w, "txtSubject"), TextBox).Text = pSubject
+                                           If pBody IsNot Nothing Then DirectCast(Member(w, "txtBody"), TextBox).Text = pBody
                                            DirectCast(Member(w, "bSend"), Button).PerformClick()
                                        Catch ex As Exception
                                            _failure = ex
@@ -252,6 +253,23 @@ Public Class NetJobsTests
         Assert.Empty(mails("maier@holz.example").Attachments)
         ' Both are logged as sent and free again.
         Assert.Equal(2, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL AND IST_BEARBEITUNG = 0").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub C4_QueuedMailShownInTheMailDialog_TheTextTypedThereIsSent()
+        MailAccount("VERSANDMODUL")
+        WriteRight("VERSAND_MAIL_NO")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND (MODUL, AN, VON, BETREFF, INHALT_TEXT, IST_EMAIL, IST_BEARBEITUNG, ID_USERS, ID_ACL) VALUES " &
+                                   "(N'F_Rech', N'huber@wald.example', N'buero@forst.example', N'Rechnung R-1', N'Anbei die Rechnung.', 1, 0, 1, 1)")
+        ' The queue's Email/Druck shows the mail in the dialog; the user writes a text of his own there and sends it.
+        Using MailDialog(Nothing, "Rechnung R-1", "Bitte bis Freitag zahlen.")
+            RunInNode("VERSAND_MAIL_NO", "bbiVersandMailAdd")
+        End Using
+        Dim mail = Assert.Single(_smtp.Mails)
+        Dim body As String = MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes(mail.Value))).HtmlBody
+        Assert.Contains("Bitte bis Freitag zahlen.", body)
+        Assert.DoesNotContain("Anbei die Rechnung.", body)
+        Assert.Equal(1, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM MAILVERSAND WHERE DATUM_ERFOLGREICH_VERSANDT IS NOT NULL").Rows(0)(0)))
     End Sub
 
     <Fact>
