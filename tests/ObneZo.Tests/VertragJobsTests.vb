@@ -240,6 +240,42 @@ Public Class VertragJobsTests
         Assert.Equal("Fichte Langholz|57|8|FI|88", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeByAnAbsoluteAmount_ChosenByAClickOnItsOption()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        Dim failures As New List(Of Exception)
+        InContract(
+            Sub(f)
+                Dim dp = M(f, "docPreis")
+                Doc(dp, True)
+                Dim up = dp.MaximizedControl
+                Click(up, "bbiNeu")
+                M(up, "uctBezeichnung").Value = "Fichte Langholz"
+                Key(M(up, "ucnPreis"), "80")
+                Key(M(up, "uchMe"), "fm")
+                M(up, "uctHolzart").Value = "FI"
+                Click(up, "bbiSpeichern")
+                M(up, "gvPreis").SelectRow(0)
+                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
+                    Sub(w)
+                        ' The user's click in the middle of the low, wide group, where its second option (Absolut) lies.
+                        Dim rg = CType(M(w, "rgPreis"), Control)
+                        Dim at = rg.GetChildAtPoint(New Drawing.Point(rg.Width \ 2, rg.Height \ 2))
+                        Assert.True(at IsNot Nothing, "no option in the middle of the group")
+                        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(at, {EventArgs.Empty})
+                        Key(M(w, "ucnPreisAbsolut"), "5")
+                        Click(w, "bbiSerienAnderung")
+                    End Sub, failures)
+                    Click(up, "bbiSerienAnderung")
+                End Using
+                Doc(dp, False)
+            End Sub)
+        If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
+        Assert.Contains("IN-GL-32", Messages())
+        Assert.Equal(85.0, CDbl(DorlaVex.C_Data.Table("SELECT CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0)))
+    End Sub
+
     ''' <summary>Keys pText into the value box of a field, which a user sees only where it lies within the field.</summary>
     Private Shared Sub Key(pField As Control, pText As String)
         Dim box = CType(M(pField, "txtValue"), Control)

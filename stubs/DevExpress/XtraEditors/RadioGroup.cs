@@ -57,16 +57,26 @@ namespace DevExpress.XtraEditors
         void Fill()
         {
             Controls.Clear();
-            int y = 0;
             for (int i = 0; i < Properties.Items.Count; i++)
             {
                 var item = Properties.Items[i];
                 int index = i;
-                var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, Top = y, Left = 2, AutoSize = true, Checked = i == selectedIndex };
+                var rb = new RadioButton { Text = item.Description, Enabled = item.Enabled, Checked = i == selectedIndex };
                 rb.CheckedChanged += (s, e) => { if (!filling && rb.Checked && !Properties.ReadOnly) SelectedIndex = index; };
                 Controls.Add(rb);
-                y += 22;
             }
+            Arrange();
         }
+        /// <summary>The items fill the editor in rows of Properties.Columns cells (0: as many rows of 20 px as fit, and the
+        /// columns the items then need), left to right, each cell an equal share of the editor.</summary>
+        void Arrange()
+        {
+            int n = Controls.Count;
+            if (n == 0) return;
+            int fit = Math.Max(1, Height / 20), columns = Properties.Columns > 0 ? Properties.Columns : (n + fit - 1) / fit;
+            int rows = (n + columns - 1) / columns, w = Width / columns, h = Height / rows;
+            for (int i = 0; i < n; i++) Controls[i].Bounds = new System.Drawing.Rectangle(i % columns * w + 2, i / columns * h, w - 2, h);
+        }
+        protected override void OnSizeChanged(EventArgs e) { base.OnSizeChanged(e); Arrange(); }
     }
 }
