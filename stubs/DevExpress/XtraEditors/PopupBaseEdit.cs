@@ -64,6 +64,8 @@ namespace DevExpress.XtraEditors
             internal Func<Keys, bool> Key;
             protected override bool ProcessDialogKey(Keys keyData) { return Key != null && Key(keyData) || base.ProcessDialogKey(keyData); }
             protected override bool ProcessCmdKey(ref Message m, Keys keyData) { return Key != null && Key(keyData) || base.ProcessCmdKey(ref m, keyData); }
+            /// <summary>Closed, it hands the keyboard back to the form (a tool strip keeps it past Close; a clicked item gives it back).</summary>
+            protected override void OnClosed(ToolStripDropDownClosedEventArgs e) { OnItemClicked(new ToolStripItemClickedEventArgs(null)); base.OnClosed(e); }
         }
         /// <summary>F4 or Alt+Down opens the drop-down of a list.</summary>
         protected override void OnKeyDown(KeyEventArgs e)
