@@ -7,7 +7,9 @@ namespace DevExpress.XtraEditors
     {
         public LabelControl() { AutoSize = true; }
         public DevExpress.Utils.AppearanceObject Appearance { get; } = new DevExpress.Utils.AppearanceObject();
-        public LabelAutoSizeMode AutoSizeMode { get; set; }
+        /// <summary>None keeps the label's size; the other modes size it to its text.</summary>
+        public LabelAutoSizeMode AutoSizeMode { get { return autoSizeMode; } set { autoSizeMode = value; AutoSize = value != LabelAutoSizeMode.None; } }
+        LabelAutoSizeMode autoSizeMode;
         public ImageAlignToText ImageAlignToText { get; set; }
         public int IndentBetweenImageAndText { get; set; }
         public object StyleController { get; set; }
@@ -20,8 +22,18 @@ namespace DevExpress.XtraEditors
         protected override void OnPaint(PaintEventArgs e)
         {
             if (!AllowHtmlString) { base.OnPaint(e); return; }
+            Runs(e.Graphics);
+        }
+        /// <summary>With markup: the size of the lines as they are drawn, padding included.</summary>
+        public override System.Drawing.Size GetPreferredSize(System.Drawing.Size proposedSize)
+        {
+            return AllowHtmlString ? Runs(null) : base.GetPreferredSize(proposedSize);
+        }
+        /// <summary>Draws the text's runs (none when g is null) and returns the size of their lines, padding included.</summary>
+        System.Drawing.Size Runs(System.Drawing.Graphics g)
+        {
             const TextFormatFlags flags = TextFormatFlags.NoPadding | TextFormatFlags.NoPrefix;
-            int x = Padding.Left, y = Padding.Top;
+            int x = Padding.Left, y = Padding.Top, width = x;
             var style = Font.Style;
             foreach (System.Text.RegularExpressions.Match m in System.Text.RegularExpressions.Regex.Matches(Text ?? "", @"<(/?)(\w+)[^>]*>|\r?\n|[^<\r\n]+|<"))
             {
@@ -33,11 +45,13 @@ namespace DevExpress.XtraEditors
                     using (var font = new System.Drawing.Font(Font, style))
                     {
                         string run = System.Net.WebUtility.HtmlDecode(m.Value);
-                        TextRenderer.DrawText(e.Graphics, run, font, new System.Drawing.Point(x, y), Enabled ? ForeColor : System.Drawing.SystemColors.GrayText, flags);
+                        if (g != null) TextRenderer.DrawText(g, run, font, new System.Drawing.Point(x, y), Enabled ? ForeColor : System.Drawing.SystemColors.GrayText, flags);
                         // Measured with a mark behind it, so that spaces at the run's end count.
-                        x += TextRenderer.MeasureText(e.Graphics, run + ".", font, System.Drawing.Size.Empty, flags).Width - TextRenderer.MeasureText(e.Graphics, ".", font, System.Drawing.Size.Empty, flags).Width;
+                        x += TextRenderer.MeasureText(run + ".", font, System.Drawing.Size.Empty, flags).Width - TextRenderer.MeasureText(".", font, System.Drawing.Size.Empty, flags).Width;
+                        width = System.Math.Max(width, x);
                     }
             }
+            return new System.Drawing.Size(width + Padding.Right, y + Font.Height + Padding.Bottom);
         }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public bool LineVisible { get; set; }
