@@ -29,7 +29,9 @@ namespace DevExpress.XtraBars
         public bool CausesValidation { get; set; }
         public int ImageIndex { get => ImageOptions.ImageIndex; set => ImageOptions.ImageIndex = value; }
         public int LargeImageIndex { get; set; } = -1;
-        public DevExpress.Utils.DefaultBoolean AllowHtmlText { get; set; }
+        /// <summary>True: the caption's markup is drawn, not shown (a static item shows it as a label with markup does).</summary>
+        public DevExpress.Utils.DefaultBoolean AllowHtmlText { get => _allowHtmlText; set { _allowHtmlText = value; RenewStrip(); } }
+        private DevExpress.Utils.DefaultBoolean _allowHtmlText = DevExpress.Utils.DefaultBoolean.Default;
         public event ItemClickEventHandler ItemClick;
         public DevExpress.XtraBars.Ribbon.RibbonItemStyles RibbonStyle { get; set; }
         public bool AllowTextClipping { get; set; } = true;

@@ -22,36 +22,36 @@ namespace DevExpress.XtraEditors
         protected override void OnPaint(PaintEventArgs e)
         {
             if (!AllowHtmlString) { base.OnPaint(e); return; }
-            Runs(e.Graphics);
+            Runs(e.Graphics, Text, Font, Padding, Enabled ? ForeColor : System.Drawing.SystemColors.GrayText);
         }
         /// <summary>With markup: the size of the lines as they are drawn, padding included.</summary>
         public override System.Drawing.Size GetPreferredSize(System.Drawing.Size proposedSize)
         {
-            return AllowHtmlString ? Runs(null) : base.GetPreferredSize(proposedSize);
+            return AllowHtmlString ? Runs(null, Text, Font, Padding, ForeColor) : base.GetPreferredSize(proposedSize);
         }
-        /// <summary>Draws the text's runs (none when g is null) and returns the size of their lines, padding included.</summary>
-        System.Drawing.Size Runs(System.Drawing.Graphics g)
+        /// <summary>Draws the runs of a text with markup (none when g is null) and returns the size of their lines, padding included.</summary>
+        internal static System.Drawing.Size Runs(System.Drawing.Graphics g, string text, System.Drawing.Font baseFont, Padding padding, System.Drawing.Color color)
         {
             const TextFormatFlags flags = TextFormatFlags.NoPadding | TextFormatFlags.NoPrefix;
-            int x = Padding.Left, y = Padding.Top, width = x;
-            var style = Font.Style;
-            foreach (System.Text.RegularExpressions.Match m in System.Text.RegularExpressions.Regex.Matches(Text ?? "", @"<(/?)(\w+)[^>]*>|\r?\n|[^<\r\n]+|<"))
+            int x = padding.Left, y = padding.Top, width = x;
+            var style = baseFont.Style;
+            foreach (System.Text.RegularExpressions.Match m in System.Text.RegularExpressions.Regex.Matches(text ?? "", @"<(/?)(\w+)[^>]*>|\r?\n|[^<\r\n]+|<"))
             {
                 string tag = m.Groups[2].Value.ToLowerInvariant();
                 var s = tag == "b" ? System.Drawing.FontStyle.Bold : tag == "i" ? System.Drawing.FontStyle.Italic : tag == "u" ? System.Drawing.FontStyle.Underline : System.Drawing.FontStyle.Regular;
                 if (s != System.Drawing.FontStyle.Regular) style = m.Groups[1].Length > 0 ? style & ~s : style | s;
-                else if (tag == "br" || m.Value.EndsWith("\n")) { x = Padding.Left; y += Font.Height; }
+                else if (tag == "br" || m.Value.EndsWith("\n")) { x = padding.Left; y += baseFont.Height; }
                 else if (tag == "")
-                    using (var font = new System.Drawing.Font(Font, style))
+                    using (var font = new System.Drawing.Font(baseFont, style))
                     {
                         string run = System.Net.WebUtility.HtmlDecode(m.Value);
-                        if (g != null) TextRenderer.DrawText(g, run, font, new System.Drawing.Point(x, y), Enabled ? ForeColor : System.Drawing.SystemColors.GrayText, flags);
+                        if (g != null) TextRenderer.DrawText(g, run, font, new System.Drawing.Point(x, y), color, flags);
                         // Measured with a mark behind it, so that spaces at the run's end count.
                         x += TextRenderer.MeasureText(run + ".", font, System.Drawing.Size.Empty, flags).Width - TextRenderer.MeasureText(".", font, System.Drawing.Size.Empty, flags).Width;
                         width = System.Math.Max(width, x);
                     }
             }
-            return new System.Drawing.Size(width + Padding.Right, y + Font.Height + Padding.Bottom);
+            return new System.Drawing.Size(width + padding.Right, y + baseFont.Height + padding.Bottom);
         }
         public DevExpress.Utils.ImageOptions ImageOptions { get; } = new DevExpress.Utils.ImageOptions();
         public bool LineVisible { get; set; }
