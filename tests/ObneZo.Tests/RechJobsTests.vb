@@ -143,6 +143,20 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Rech_Opened_TheCustomerBlockShowsTheCustomersName()
+        Dim failures As New List(Of Exception)
+        InInvoice(failures,
+            Sub(f)
+                Dim kunde = f.GetType().GetField("objKunde", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                Dim label = CType(M(kunde, "lcHtmlInfo"), DevExpress.XtraEditors.LabelControl)
+                ' The name is a line of the block's text below the company's; the label is high enough to show it.
+                Dim line = Array.FindIndex(label.Text.Split({"<br>"}, StringSplitOptions.None), Function(s) s = "Muster")
+                Assert.True(line > 0, label.Text)
+                Assert.True(label.Height >= label.Padding.Top + (line + 1) * label.Font.Height, $"height {label.Height}, line {line}")
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub F_Rech_GoodsPosition_WithoutUnit_IsRefusedWithItsMessage()
         Dim failures As New List(Of Exception)
         InInvoice(failures,
