@@ -105,6 +105,55 @@ Public Class AdrJobs3Tests
         Assert.Equal("5001|Tanne", DorlaVex.C_Data.Table("SELECT NUMMER, NAME FROM ADR WHERE ID <> 1").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & r(1).ToString).Single())
     End Sub
 
+    <Fact>
+    Public Sub NewAddress_DebtorAccountKeyedOnPageTwo_ReadBackAsTyped()
+        Dim offered As String = Nothing, shown As String = "", readBack As String = Nothing
+        Dim failures = InMainWindow(Function(m)
+                                        NetJobsTests.ClickInNode(m, "ADR", "bbiNeu")
+                                        Dim f = Application.OpenForms.OfType(Of CalneRio.F_Adresse)().Single()
+                                        Try
+                                            Dim adr = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain").SelectedTabPage.Controls(0)
+                                            Dim xtcAdr = Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr")
+                                            Dim uc1 = xtcAdr.SelectedTabPage.Controls(0)
+                                            Field(Of Object)(uc1, "ucnNummer").Value = 5001
+                                            Field(Of Object)(uc1, "uctKurzbezeichnung").Value = "TA"
+                                            Field(Of Object)(uc1, "uctName").Value = "Tanne"
+                                            Click(adr, "bbiSpeichern")
+                                            ' The form goes on to the second page, where the debtor account is keyed in.
+                                            Dim uc2 = xtcAdr.SelectedTabPage.Controls(0)
+                                            offered = Field(Of Object)(uc2, "uctFibuDebitorKonto").Value.ToString
+                                            Field(Of Object)(uc2, "uctFibuDebitorKonto").Value = "D-10042"
+                                            Click(adr, "bbiSpeichern")
+                                            shown = Messages()
+                                            If Field(Of DevExpress.XtraBars.BarButtonItem)(adr, "bbiAbbrechen").Enabled Then Click(adr, "bbiAbbrechen")
+                                        Finally
+                                            f.Close()
+                                            f.Dispose()
+                                        End Try
+                                        ' The node's list refreshed and the saved address opened again from it: its second page.
+                                        Click(m, "bbiAktualisieren")
+                                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(m, "gvMain")
+                                        gv.FocusedRowHandle = Enumerable.Range(0, gv.RowCount).Single(Function(i) gv.GetRowCellValue(i, "ID").ToString <> "1")
+                                        Click(m, "bbiBearbeiten")
+                                        Dim again = Application.OpenForms.OfType(Of CalneRio.F_Adresse)().Single()
+                                        Try
+                                            Dim adr = Field(Of DevExpress.XtraTab.XtraTabControl)(again, "xtcMain").SelectedTabPage.Controls(0)
+                                            Dim xtcAdr = Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr")
+                                            xtcAdr.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(adr, "xtpAdresse2")
+                                            readBack = Field(Of Object)(xtcAdr.SelectedTabPage.Controls(0), "uctFibuDebitorKonto").Value.ToString
+                                        Finally
+                                            again.Close()
+                                            again.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.True(shown = "", shown)
+        Assert.Equal("", offered)
+        Assert.Equal("D-10042", readBack)
+        Assert.Equal("D-10042", DorlaVex.C_Data.Table("SELECT FIBU_DEBITORKONTO FROM ADR WHERE NUMMER = N'5001'").Rows(0)(0).ToString)
+    End Sub
+
     ''' <summary>Runs pOpen; each step runs once on the first shown form of its type, in their order (a step may open the
     ''' next step's dialog).</summary>
     Friend Shared Sub WithSteps(ByVal pOpen As Action, ParamArray pSteps() As Tuple(Of Type, Action(Of Form)))
