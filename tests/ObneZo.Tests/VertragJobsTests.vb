@@ -141,6 +141,30 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Vertrag_Header_PlaceOfFulfilmentTypePicked_OffersTheCustomerOnlyFromItsCategories()
+        ' The customer is a buyer (category 1); one kind takes the address from buyers and sawmills, one from sawmills only.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'4001', N'HOLZ', N'Holzkauf')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFUELLUNGSORT_TYP (KURZ, LANG, TYP, T_KAT_ADRESS_ID, UNZULASSIG) VALUES (N'KS', N'Käufer oder Säge', N'ADR', N'1,2', 0), (N'SG', N'Säge', N'ADR', N'2', 0)")
+        Dim offered As New List(Of String)
+        InContract(Sub(f)
+                       DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'SAEGE', N'Sägewerk', N'SAEGE', 0)")
+                       DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET ID_ADR_KU = 1")
+                       Dim dk = M(f, "docVertragKopf")
+                       Doc(dk, True)
+                       Dim uk = dk.MaximizedControl
+                       Click(uk, "bbiBearbeiten")
+                       For Each kind In {"KS", "SG"}
+                           Key(M(uk, "uchErfullungsort"), kind)
+                           offered.Add(M(uk, "uchAdressES").Value.ToString)
+                       Next
+                       Click(uk, "bbiAbbrechen")
+                       Doc(dk, False)
+                   End Sub)
+        Assert.Equal("4001|", String.Join("|", offered))
+    End Sub
+
+    <Fact>
     Public Sub F_Vertrag_Zert_DocOpen_WritesTheCertificatesStoredFileToTheTempFolder()
         LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, NAME) VALUES (N'500', N'Säge Nord')")
