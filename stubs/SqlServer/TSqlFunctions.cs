@@ -407,8 +407,9 @@ namespace Microsoft.Data.SqlClient
                 a[0] is long || a[0] is double || decimal.TryParse(Text(a[0]) ?? "", NumberStyles.Number, CultureInfo.InvariantCulture, out _) ? 1L : 0L;
         }
 
-        /// <summary>The database's function dbo.f_wfp_GetFileName(path): the file name after the path's last \ or /.</summary>
+        /// <summary>The database's function dbo.f_wfp_GetFileName(path), also named f_midetor_GetFileName: the file name after the path's last \ or /.</summary>
         [SqliteFunction(Name = "f_wfp_GetFileName", Arguments = 1, FuncType = FunctionType.Scalar)]
+        [SqliteFunction(Name = "f_midetor_GetFileName", Arguments = 1, FuncType = FunctionType.Scalar)]
         private sealed class GetFileName : SqliteFunction
         {
             public override object Invoke(object[] a)

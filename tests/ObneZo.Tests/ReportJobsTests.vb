@@ -64,6 +64,32 @@ Public Class ReportJobsTests
     End Sub
 
     <Fact>
+    Public Sub CustomReports_TheNodeWithTheNewGenerator_ListsTheReportsFileName()
+        ' 027's generators (DEMO_GENERATOR_USE 1; C_Gen reads it once per process: the field takes this database's value).
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        useNew.SetValue(Nothing, True)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CUSTOM_RIBBON_ADDONS (NODE_TAG, TEXT, IST_BUTTON, IST_CONTEXT_MENU, IST_REPORT, COMMAND) VALUES (N'ADR_KU', N'Adressliste', 1, 0, 1, N'C:\Berichte\Adressliste.repx')")
+        Dim listed As String = "", shown As String = ""
+        Dim failures As List(Of String)
+        Try
+            failures = InMainWindow(Function(f)
+                                        ImportJobsTests.FocusNode(f, "REPORT_CUSTOM")
+                                        shown = Messages()
+                                        Dim gv = HabJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        listed = String.Join("|", gv.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).Where(Function(c) c.Visible).Select(Function(c) gv.GetRowCellValue(0, c).ToString))
+                                        Return New List(Of String)
+                                    End Function)
+        Finally
+            useNew.SetValue(Nothing, before)
+        End Try
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.True(shown = "", shown)
+        Assert.Equal("Adressliste|Adressliste.repx", listed)
+    End Sub
+
+    <Fact>
     Public Sub CustomReports_Neu_OpensAnEmptyDesignerWhoseSpeichernWritesTheLayoutToTheFileNamed()
         Dim target = Path.Combine(_dir, "Holzliste.repx")
         Dim stage As String = ""
