@@ -273,6 +273,47 @@ Public Class HabJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub PileDocument_AddedThroughThePicturesMenu_StoredAndOpened()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        Dim photo As String = Path.Combine(_dir, "Fotos", "Polter 7.png")
+        Directory.CreateDirectory(Path.GetDirectoryName(photo))
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save(photo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO POLTER (NUMMER, ID_HAB_KOPF, GUID) VALUES (N'P7', 1, NEWID())"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the pile tab's map
+        ' The list opened with the node's Bearbeiten; on its pile's documents a right click on the picture, the menu's add
+        ' item (New, on top) with the photo picked; then a right click again and its open item (below it).
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPolterdaten")
+                Dim pile = Field(Of Object)(xtc.SelectedTabPage.Controls(0), "objPolter")
+                Field(Of DevExpress.XtraTab.XtraTabControl)(pile, "xtcPolterdaten").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(pile, "xtpPolterDoc")
+                Dim pe = Field(Of DevExpress.XtraEditors.PictureEdit)(Field(Of Object)(pile, "ucDocPolter"), "peDoc")
+                Dim menu As DevExpress.Utils.Menu.DXPopupMenu = Nothing
+                AddHandler pe.PopupMenuShowing, Sub(s, e) menu = e.PopupMenu
+                For Each item In {0, 1}
+                    Dim at As New Drawing.Point(pe.Width \ 2, pe.Height \ 2)
+                    GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pe, {New MouseEventArgs(MouseButtons.Right, 1, at.X, at.Y, 0)})
+                    Using pick = PickFile(photo)
+                        menu.Items(item).GenerateClickEvent()
+                    End Using
+                Next
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Dim row = DorlaVex.C_Data.Table("SELECT ID_POLTER, DOKUMENT, DOKUMENT_FILE FROM POLTER_DOKUMENTE").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, CInt(row("ID_POLTER")))
+        Assert.EndsWith("_Polter 7.png", row("DOKUMENT").ToString)
+        Assert.Equal(File.ReadAllBytes(photo), CType(row("DOKUMENT_FILE"), Byte()))
+        Assert.True(File.Exists(Path.Combine(_dir, row("DOKUMENT").ToString)), "the opened copy in the temp folder")
+    End Sub
+
+    <Fact>
     Public Sub Lot_DeletedFromTheLotTab_WithItsEntries_OneWithAnInvoicedEntryRefused()
         MasterRows()
         For Each q In {"INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",

@@ -14,12 +14,25 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged;
         /// <summary>Raised before the context menu opens on a right click; Cancel keeps it closed.</summary>
         public event EventHandler<DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs> PopupMenuShowing;
+        /// <summary>A right click opens the editor's own menu (items tagged with their StringId), unless ShowMenu is off or the handler cancels.</summary>
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
-            if (e.Button != MouseButtons.Right) return;
-            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(ContextMenuStrip, e.Location);
+            if (e.Button != MouseButtons.Right || !Properties.ShowMenu) return;
+            var menu = new DevExpress.Utils.Menu.DXPopupMenu();
+            bool edit = !Properties.ReadOnly;
+            MenuItem(menu, StringId.PictureEditMenuCopy, "Copy", Image != null, () => Clipboard.SetImage(Image));
+            MenuItem(menu, StringId.PictureEditMenuPaste, "Paste", edit, () => { if (Clipboard.ContainsImage()) EditValue = Clipboard.GetImage(); });
+            MenuItem(menu, StringId.PictureEditMenuClear, "Delete", edit && Image != null, () => EditValue = null);
+            MenuItem(menu, StringId.PictureEditMenuLoad, "Load...", edit, () => { using (var d = new OpenFileDialog()) if (d.ShowDialog() == DialogResult.OK) EditValue = System.IO.File.ReadAllBytes(d.FileName); });
+            MenuItem(menu, StringId.PictureEditMenuSave, "Save As...", Image != null, () => { using (var d = new SaveFileDialog()) if (d.ShowDialog() == DialogResult.OK) Image.Save(d.FileName); });
+            var a = new DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs(menu, e.Location);
             PopupMenuShowing?.Invoke(this, a);
+            if (!a.Cancel) menu.ShowPopup(this, e.Location);
+        }
+        static void MenuItem(DevExpress.Utils.Menu.DXPopupMenu menu, StringId id, string caption, bool enabled, Action click)
+        {
+            menu.Items.Add(new DevExpress.Utils.Menu.DXMenuItem(caption, (s, e) => click()) { Tag = id, Enabled = enabled });
         }
         public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
