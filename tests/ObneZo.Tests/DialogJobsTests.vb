@@ -89,6 +89,24 @@ Public Class DialogJobsTests
     End Sub
 
     <Fact>
+    Public Sub DocumentsTab_AnOpenedDocumentChanged_IsWrittenBackOnClosing()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_DOKUMENTE (ID_ADR, DOKUMENT, DOKUMENT_FILE) VALUES (1, N'Lageplan 12.txt', @F)",
+                                   DorlaVex.C_Data.ParBindVarBinary("F", Text.Encoding.UTF8.GetBytes("Parzelle 12/3" & vbNullChar)))
+        ' Bearbeiten on the listed document opens its copy in the temp folder; the copy is changed, then the tab closed.
+        OnDocumentsTab(Sub(uc)
+                           AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                           Dim copy As String = Path.Combine(_dir, "Lageplan 12.txt")
+                           File.WriteAllText(copy, "Parzelle 12/4")
+                           File.SetLastWriteTime(copy, Date.Now.AddMinutes(1))
+                       End Sub)
+        Dim row = DorlaVex.C_Data.Table("SELECT DOKUMENT_FILE, IST_ZIP FROM ADR_DOKUMENTE").Rows.Cast(Of DataRow).Single()
+        Dim stored = CType(row("DOKUMENT_FILE"), Byte())
+        Assert.Equal("Parzelle 12/4", Text.Encoding.UTF8.GetString(stored, 0, stored.Length - 1)) ' one byte more than the file, as the tab stores it
+        Assert.False(CBool(row("IST_ZIP")))
+    End Sub
+
+    <Fact>
     Public Sub DocumentsTab_WithoutTheWriteRight_NewIsRefused()
         DorlaVex.C_Data.ExecuteSQL("UPDATE USERS_TREEVIEW SET SCHREIBEN = 0 WHERE ID_USERS = 1 AND TREEVIEW = N'ADR_TAB_DOKUMENTE'")
         Dim shown = OnDocumentsTab(Sub(uc) AdrJobs3Tests.Click(uc, "bbiNeu")) ' no dialog opens
