@@ -338,6 +338,34 @@ Public Class VertragJobsTests
         Assert.Equal("1|Zaunplan.txt|10|1|1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_WPV_KOPF, DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS, ID_USERS_ANDERUNG FROM WPV_DOKUMENTE").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
+    <Fact>
+    Public Sub F_Waldpflegevertrag_DocumentsPage_AZippedDocumentOpenedAndChanged_IsWrittenBackOnClosing()
+        LanviVo.C_SharedData.WindowsTempPath = _dir & Path.DirectorySeparatorChar
+        Dim zip As New MemoryStream()
+        Using a As New IO.Compression.ZipArchive(zip, IO.Compression.ZipArchiveMode.Create, True), w As New StreamWriter(a.CreateEntry("Zaunplan.txt").Open())
+            w.Write("Zaun 120 m")
+        End Using
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_DOKUMENTE (ID_WPV_KOPF, DOKUMENT, DOKUMENT_FILE, IST_ZIP) VALUES (1, N'Zaunplan.txt', @F, 1)",
+                                   DorlaVex.C_Data.ParBindVarBinary("F", zip.ToArray()))
+        ' Bearbeiten on the listed document opens it, unzipped, from the temp folder; the file is changed, then the contract
+        ' closed and the question whether to store it answered Yes.
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            InCareContract(Sub(f)
+                               Page(f, "xtpWpvDokumente")
+                               Click(f, "bbiBearbeiten")
+                               Dim opened As String = Path.Combine(_dir, "Zaunplan", "Zaunplan.txt")
+                               IO.File.WriteAllText(opened, "Zaun 140 m")
+                               IO.File.SetLastWriteTime(opened, Date.Now.AddMinutes(1))
+                           End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        Dim row = DorlaVex.C_Data.Table("SELECT DOKUMENT_FILE, IST_ZIP FROM WPV_DOKUMENTE").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Zaun 140 m", Text.Encoding.UTF8.GetString(CType(row("DOKUMENT_FILE"), Byte())))
+        Assert.False(CBool(row("IST_ZIP")))
+    End Sub
+
     ''' <summary>On the planning page's list pList, Neu (bbiAddData) opens the line dialog T; its fields (name|id|value) are filled
     ''' and saved, then it is closed.</summary>
     Private Shared Sub AddLine(Of T As Form)(f As Object, pList As String, pFields As String())
