@@ -14,11 +14,12 @@ namespace DevExpress.XtraEditors
         public event EventHandler EditValueChanged;
         /// <summary>Raised before the context menu opens on a right click; Cancel keeps it closed.</summary>
         public event EventHandler<DevExpress.XtraEditors.Events.PopupMenuShowingEventArgs> PopupMenuShowing;
-        /// <summary>A right click opens the editor's own menu (items tagged with their StringId), unless ShowMenu is off or the handler cancels.</summary>
+        /// <summary>A right click opens the editor's own menu (items tagged with their StringId), unless ShowMenu is off, a menu of
+        /// the form's own (Properties.ContextMenuStrip) takes its place, or the handler cancels.</summary>
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
-            if (e.Button != MouseButtons.Right || !Properties.ShowMenu) return;
+            if (e.Button != MouseButtons.Right || !Properties.ShowMenu || Properties.ContextMenuStrip != null) return;
             var menu = new DevExpress.Utils.Menu.DXPopupMenu();
             bool edit = !Properties.ReadOnly;
             MenuItem(menu, StringId.PictureEditMenuCopy, "Copy", Image != null, () => Clipboard.SetImage(Image));
