@@ -368,7 +368,7 @@ Public Class C_SqlDataSource
                     ok = True
                 End If
             ElseIf pTypSQL.StartsWith("ADR_JALVEVIA_") Then
-                Dim ID_KAT_ADR_JALVEVIA As Integer = CInt("0" & Mid(pTypSQL, 9, pTypSQL.Length - 13)) 'ADR_JALVEVIA_2_AUFTRAG enth. mind. 13 Zeichen
+                Dim ID_KAT_ADR_JALVEVIA As Integer = CInt("0" & Mid(pTypSQL, 14, pTypSQL.Length - 18)) 'ADR_JALVEVIA_2_AUFTRAG enth. mind. 13 Zeichen
                 Dim LI_JALVEVIA_ADR_KAT_IDS As List(Of String) = Split(D_EntityKat.Rows(i).Item("JALVEVIA_ADR_KAT_IDS").ToString, ",").ToList
                 checked = LI_JALVEVIA_ADR_KAT_IDS.Select(Function(x) x).Where(Function(x) CInt("0" & x) = ID_KAT_ADR_JALVEVIA).Any
                 ok = True

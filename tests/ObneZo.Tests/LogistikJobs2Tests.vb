@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Logistics: the transport assistant and planning, deleting transport orders, delivery notes and
-''' acceptance slips, opened as the main window opens them on rows the tests make, behind the licence check.
+''' Logistics: the transport assistant and planning, deleting transport orders, delivery notes, acceptance slips,
+''' wood-ready notices and delivery confirmations, opened as the main window opens them on rows the tests make, behind the licence check.
 ''' </summary>
 Public Class LogistikJobs2Tests
     Inherits MainWindowTest
@@ -119,6 +119,27 @@ Public Class LogistikJobs2Tests
         For Each t In {"ANNAHMESCHEIN", "ANNAHMESCHEIN_DETAIL", "LIEFERSCHEIN", "LIEFERSCHEIN_DETAIL", "TRANSPORTAUFTRAG"}
             Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0)))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub WoodReadyNoticeAndDeliveryConfirmation_DeletedFromTheirNodes_WithTheirOwnRows()
+        For Each q In {"INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, ID_ACL_ORG) VALUES (N'BM-001', 30, 0, 1)",
+                       "INSERT INTO BEREITSMELDUNG_ZERT (ID_BEREITSMELDUNG, PROZENT) VALUES (1, 100)",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, NUMBER_, MENGE, IST_VORLAGE, ID_ACL_ORG) VALUES (N'DC-001', 1, 40, 0, 1)",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG_ZERT (ID_ANLIEFERBESTAETIGUNG, PROZENT) VALUES (1, 100)",
+                       "INSERT INTO JALVEVIA_FILE (ID_BEREITSMELDUNG) VALUES (1)", "INSERT INTO JALVEVIA_FILE (ID_ANLIEFERBESTAETIGUNG) VALUES (1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' On each node its row clicked, then the ribbon's Löschen; the user answers Yes.
+        InNode("BER_MEL", Sub(f)
+                              For Each n In {"BER_MEL", "ANLIEFERBESTAETIGUNG"}
+                                  ImportJobsTests.FocusNode(f, n)
+                                  ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
+                                  LogistikJobsTests.Click(f, "bbiLoschen")
+                              Next
+                          End Sub)
+        Assert.DoesNotContain("FE-", Messages())
+        Assert.Equal("0 0 0 0 0", String.Join(" ", {"BEREITSMELDUNG", "BEREITSMELDUNG_ZERT", "ANLIEFERBESTAETIGUNG", "ANLIEFERBESTAETIGUNG_ZERT", "JALVEVIA_FILE"}.Select(Function(t) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0).ToString)))
     End Sub
 
     ''' <summary>Both notices changed together from the node's serial change: the form's field pKey chosen, its control pControl given pValue, the change run; the messages shown.</summary>

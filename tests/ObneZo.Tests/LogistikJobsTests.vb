@@ -240,6 +240,31 @@ Public Class LogistikJobsTests
         Assert.Equal(35D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM ANLIEFERBESTAETIGUNG").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub DeliveryConfirmation_CtrlInTheCustomerField_ShowsTheSearchWithTheCustomersCategoryTicked()
+        NumberFormat("ANLIEFERBESTAETIGUNG", "DC-XXX")
+        ' The customer category stands for the logistics address kind customer (1); the dealer's does not.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'KU', N'Kunde', N'KU'), (N'HA', N'Händler', N'HA')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_T_KAT_ADRESS_JALVEVIA_ADRESS (ID_T_KAT_ADRESS, ID_T_JALVEVIA_ADRESS_TYP) VALUES (1, 1), (2, 3)")
+        Dim ticked As String = Nothing
+        Dim failures As New List(Of Exception)
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 0,
+            Sub(f)
+                Using tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_Adresse_Suchen)(
+                    Sub(s) ticked = String.Join(",", CType(CType(M(s, "clbcKategorie"), DevExpress.XtraEditors.CheckedListBoxControl).DataSource, IEnumerable).Cast(Of Object).Where(Function(i) CBool(CallByName(i, "IsChecked", CallType.Get))).Select(Function(i) CallByName(i, "LANG", CallType.Get))), failures)
+                    ' Ctrl pressed and let go in the field.
+                    Try
+                        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(M(M(f, "ucControlsALB"), "uchKunde"), "txtValue"), {New KeyEventArgs(Keys.ControlKey)})
+                    Catch ex As TargetInvocationException
+                        failures.Add(ex.InnerException)
+                    End Try
+                End Using
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        If failures.Count > 0 Then Throw New Exception("in the search; messages: " & Messages(), failures(0))
+        Assert.Equal("Kunde", ticked)
+    End Sub
+
     ''' <summary>The lines of the print that the form's item pItem previews (the preview closed again).</summary>
     Private Shared Function Printed(f As Form, pItem As String) As String()
         Dim lines As String() = Nothing
@@ -456,6 +481,25 @@ Public Class LogistikJobsTests
             End Sub)
         Assert.Contains("SI-GL-01", shown)
         Assert.Equal({"5"}, DorlaVex.C_Data.Table("SELECT CAST(MENGE AS INT) FROM ANNAHMESCHEIN_DETAIL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryNote_ALineDeletedWithLoschen()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, IST_VORLAGE) VALUES (N'LS-7', 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG) VALUES (1, 25, 1), (1, 5, 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL_FREE (ID_LIEFERSCHEIN_DETAIL) VALUES (1)")
+        Dim shown As String = ""
+        InNode(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN", 1,
+            Sub(f)
+                M(f, "xtcKopf").SelectedTabPage = M(f, "xtpDetail")
+                Click(f, "bbiLoschen") ' the first line is focused; asked first
+                shown = Messages()
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Contains("SI-GL-01", shown)
+        Assert.DoesNotContain("FE-", shown)
+        Assert.Equal({"5"}, DorlaVex.C_Data.Table("SELECT CAST(MENGE AS INT) FROM LIEFERSCHEIN_DETAIL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM LIEFERSCHEIN_DETAIL_FREE").Rows(0)(0)))
     End Sub
 
     <Fact>
