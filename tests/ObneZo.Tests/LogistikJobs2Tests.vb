@@ -131,14 +131,17 @@ Public Class LogistikJobs2Tests
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         ' On each node its row clicked, then the ribbon's Löschen; the user answers Yes.
+        Dim shown As String = ""
         InNode("BER_MEL", Sub(f)
                               For Each n In {"BER_MEL", "ANLIEFERBESTAETIGUNG"}
                                   ImportJobsTests.FocusNode(f, n)
                                   ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
                                   LogistikJobsTests.Click(f, "bbiLoschen")
                               Next
+                              shown = Messages()
                           End Sub)
-        Assert.DoesNotContain("FE-", Messages())
+        Assert.Contains("SI-GL-01", shown)
+        Assert.DoesNotContain("FE-", shown)
         Assert.Equal("0 0 0 0 0", String.Join(" ", {"BEREITSMELDUNG", "BEREITSMELDUNG_ZERT", "ANLIEFERBESTAETIGUNG", "ANLIEFERBESTAETIGUNG_ZERT", "JALVEVIA_FILE"}.Select(Function(t) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0).ToString)))
     End Sub
 
