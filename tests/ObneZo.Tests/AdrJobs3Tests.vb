@@ -80,33 +80,7 @@ Public Class AdrJobs3Tests
     End Sub
 
     <Fact>
-    Public Sub NewAddress_FromThePlainAddressNode_KeyedInAndSaved()
-        Dim shown As String = ""
-        Dim failures = InMainWindow(Function(m)
-                                        NetJobsTests.ClickInNode(m, "ADR", "bbiNeu")
-                                        Dim f = Application.OpenForms.OfType(Of CalneRio.F_Adresse)().Single()
-                                        Try
-                                            Dim adr = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain").SelectedTabPage.Controls(0)
-                                            Dim uc1 = Field(Of DevExpress.XtraTab.XtraTabControl)(adr, "xtcAdr").SelectedTabPage.Controls(0)
-                                            Field(Of Object)(uc1, "ucnNummer").Value = 5001
-                                            Field(Of Object)(uc1, "uctKurzbezeichnung").Value = "TA"
-                                            Field(Of Object)(uc1, "uctName").Value = "Tanne"
-                                            Click(adr, "bbiSpeichern")
-                                            shown = Messages()
-                                            If Field(Of DevExpress.XtraBars.BarButtonItem)(adr, "bbiAbbrechen").Enabled Then Click(adr, "bbiAbbrechen")
-                                        Finally
-                                            f.Close()
-                                            f.Dispose()
-                                        End Try
-                                        Return New List(Of String)
-                                    End Function)
-        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
-        Assert.True(shown = "", shown)
-        Assert.Equal("5001|Tanne", DorlaVex.C_Data.Table("SELECT NUMMER, NAME FROM ADR WHERE ID <> 1").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & r(1).ToString).Single())
-    End Sub
-
-    <Fact>
-    Public Sub NewAddress_DebtorAccountKeyedOnPageTwo_ReadBackAsTyped()
+    Public Sub NewAddress_FromThePlainAddressNode_KeyedInAndSaved_ItsDebtorAccountReadBackAsTyped()
         Dim offered As String = Nothing, shown As String = "", readBack As String = Nothing
         Dim failures = InMainWindow(Function(m)
                                         NetJobsTests.ClickInNode(m, "ADR", "bbiNeu")
@@ -151,7 +125,7 @@ Public Class AdrJobs3Tests
         Assert.True(shown = "", shown)
         Assert.Equal("", offered)
         Assert.Equal("D-10042", readBack)
-        Assert.Equal("D-10042", DorlaVex.C_Data.Table("SELECT FIBU_DEBITORKONTO FROM ADR WHERE NUMMER = N'5001'").Rows(0)(0).ToString)
+        Assert.Equal("5001|Tanne|D-10042", DorlaVex.C_Data.Table("SELECT NUMMER, NAME, FIBU_DEBITORKONTO FROM ADR WHERE ID <> 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).Single())
     End Sub
 
     ''' <summary>Runs pOpen; each step runs once on the first shown form of its type, in their order (a step may open the

@@ -235,37 +235,28 @@ Public Class VertragJobsTests
 
     <Fact>
     Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeRaisesThePriceByAPercentage()
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
-        Dim failures As New List(Of Exception)
-        InContract(
-            Sub(f)
-                Dim dp = M(f, "docPreis")
-                Doc(dp, True)
-                Dim up = dp.MaximizedControl
-                Click(up, "bbiNeu")
-                M(up, "uctBezeichnung").Value = "Fichte Langholz"
-                Key(M(up, "ucnPreis"), "80")
-                Key(M(up, "uchMe"), "fm")
-                M(up, "uctHolzart").Value = "FI"
-                Click(up, "bbiSpeichern")
-                M(up, "gvPreis").SelectRow(0)
-                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
-                    Sub(w)
-                        Key(M(w, "ucnPreisProzentual"), "10")
-                        Click(w, "bbiSerienAnderung")
-                    End Sub, failures)
-                    Click(up, "bbiSerienAnderung")
-                End Using
-                Doc(dp, False)
-            End Sub)
-        If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
-        Assert.Contains("IN-GL-32", Messages())
-        Assert.Equal("Fichte Langholz|57|8|FI|88", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal(88.0, SerialChangeOfAPriceLineOf80(
+            Sub(w)
+                Key(M(w, "ucnPreisProzentual"), "10")
+            End Sub))
     End Sub
 
     <Fact>
     Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeByAnAbsoluteAmount_ChosenByAClickOnItsOption()
+        Assert.Equal(85.0, SerialChangeOfAPriceLineOf80(
+            Sub(w)
+                ' The user's click in the middle of the low, wide group, where its second option (Absolut) lies.
+                Dim rg = CType(M(w, "rgPreis"), Control)
+                Dim at = rg.GetChildAtPoint(New Drawing.Point(rg.Width \ 2, rg.Height \ 2))
+                Assert.True(at IsNot Nothing, "no option in the middle of the group")
+                GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(at, {EventArgs.Empty})
+                Key(M(w, "ucnPreisAbsolut"), "5")
+            End Sub))
+    End Sub
+
+    ''' <summary>A price line of 80 saved in a contract's price panel, selected, and changed in the serial change as
+    ''' pChoose keys it; returns the line's price after the change.</summary>
+    Private Function SerialChangeOfAPriceLineOf80(pChoose As Action(Of Global.ObneZo.F_Vertrag_SerienAnderung)) As Double
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
         Dim failures As New List(Of Exception)
@@ -283,12 +274,7 @@ Public Class VertragJobsTests
                 M(up, "gvPreis").SelectRow(0)
                 Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
                     Sub(w)
-                        ' The user's click in the middle of the low, wide group, where its second option (Absolut) lies.
-                        Dim rg = CType(M(w, "rgPreis"), Control)
-                        Dim at = rg.GetChildAtPoint(New Drawing.Point(rg.Width \ 2, rg.Height \ 2))
-                        Assert.True(at IsNot Nothing, "no option in the middle of the group")
-                        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(at, {EventArgs.Empty})
-                        Key(M(w, "ucnPreisAbsolut"), "5")
+                        pChoose(w)
                         Click(w, "bbiSerienAnderung")
                     End Sub, failures)
                     Click(up, "bbiSerienAnderung")
@@ -297,8 +283,9 @@ Public Class VertragJobsTests
             End Sub)
         If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
         Assert.Contains("IN-GL-32", Messages())
-        Assert.Equal(85.0, CDbl(DorlaVex.C_Data.Table("SELECT CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0)))
-    End Sub
+        Assert.Equal("Fichte Langholz|57|8|FI", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
+        Return CDbl(DorlaVex.C_Data.Table("SELECT CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0))
+    End Function
 
     ''' <summary>Keys pText into the value box of a field, which a user sees only where it lies within the field.</summary>
     Private Shared Sub Key(pField As Control, pText As String)
