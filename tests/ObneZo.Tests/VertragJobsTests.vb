@@ -283,8 +283,9 @@ Public Class VertragJobsTests
             End Sub)
         If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
         Assert.Contains("IN-GL-32", Messages())
-        Assert.Equal("Fichte Langholz|57|8|FI", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single().ItemArray))
-        Return CDbl(DorlaVex.C_Data.Table("SELECT CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0))
+        Dim line = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Fichte Langholz|57|8|FI", String.Join("|", line(0), line(1)))
+        Return CDbl(line(2))
     End Function
 
     ''' <summary>Keys pText into the value box of a field, which a user sees only where it lies within the field.</summary>
