@@ -56,10 +56,13 @@ internal static class LocalHost
         using (var r = new StreamReader(request.InputStream, Encoding.UTF8)) return r.ReadToEnd();
     }
 
+    /// <summary>Answers and closes the connection: the listener drops a kept-alive connection after 15 idle seconds, and Mono's
+    /// client, reusing one dropped that way, waits for an answer that never comes.</summary>
     public static void Write(HttpListenerResponse response, int status, string contentType, string text)
     {
         byte[] bytes = Encoding.UTF8.GetBytes(text);
         response.StatusCode = status;
+        response.KeepAlive = false;
         response.ContentType = contentType;
         response.ContentLength64 = bytes.Length;
         response.OutputStream.Write(bytes, 0, bytes.Length);
