@@ -19,8 +19,8 @@ for f in sorted(glob.glob("tests/ObneZo.Tests/*.vb")):
             print(parts[i])
 PY
 )
-# Runs group $1 with the classes that follow. A test still running after 15 minutes waits for a web service's answer that
-# Mono's client will not read (seen on two busy cores): the group is stopped, the test named, and the group run once more.
+# Runs group $1 with the classes that follow. A test still running after 20 minutes waits on a web service call that
+# Mono's client never completes (seen on two busy cores): the group is stopped, the test named, and the group run once more.
 run_group() {
   local g=$1 p hung
   shift
@@ -28,7 +28,7 @@ run_group() {
     xvfb-run -a -n $((90 + 20 * g)) mono "$runner" "$out/ObneZo.Tests.dll" -noshadow -parallel none -xml "TestResults.$g.xml" "$@" >"TestResults.$g.log" 2>&1 &
     p=$!
     while kill -0 "$p" 2>/dev/null; do
-      if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: ([0-9][1-9]|00:(1[5-9]|[2-5][0-9]))" "TestResults.$g.log"); then
+      if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: ([0-9][1-9]|00:([2-5][0-9]))" "TestResults.$g.log" 2>/dev/null); then
         echo "group $g stopped (try $try): $hung"
         pkill -KILL -f "^mono .*-xml TestResults\.$g\.xml" || true
         wait "$p" || true

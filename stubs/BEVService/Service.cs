@@ -178,9 +178,6 @@ namespace BEVService
             Send(stream, "HTTP/1.1 " + status + "\r\nContent-Type: " + type + "\r\nContent-Length: " + reply.Length + "\r\nConnection: close\r\n\r\n");
             stream.Write(reply, 0, reply.Length);
             stream.Flush();
-            // The client closes first, once it has read the answer (bounded by the read timeout): Mono's TLS client, getting
-            // the answer and the close at once, can leave the answer unread.
-            while (stream.ReadByte() >= 0) { }
         }
 
         private static void Send(Stream stream, string text)
