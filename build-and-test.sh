@@ -28,7 +28,7 @@ run_group() {
     xvfb-run -a -n $((90 + 20 * g)) mono "$runner" "$out/ObneZo.Tests.dll" -noshadow -parallel none -xml "TestResults.$g.xml" "$@" >"TestResults.$g.log" 2>&1 &
     p=$!
     while kill -0 "$p" 2>/dev/null; do
-      if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: ([0-9][1-9]|00:([2-5][0-9]))" "TestResults.$g.log" 2>/dev/null); then
+      if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: 00:[2-5][0-9]" "TestResults.$g.log" 2>/dev/null); then
         echo "group $g stopped (try $try): $hung"
         pkill -KILL -f "^mono .*-xml TestResults\.$g\.xml" || true
         wait "$p" || true
