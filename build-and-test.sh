@@ -19,6 +19,12 @@ for f in sorted(glob.glob("tests/ObneZo.Tests/*.vb")):
             print(parts[i])
 PY
 )
+# Stops process $1 and its children, the children first.
+kill_tree() {
+  local c
+  for c in $(pgrep -P "$1"); do kill_tree "$c"; done
+  kill -KILL "$1" 2>/dev/null || true
+}
 # Runs group $1 with the classes that follow. A test still running after 20 minutes waits on a web service call that
 # Mono's client never completes (seen on two busy cores): the group is stopped, the test named, and the group run once more.
 run_group() {
@@ -30,7 +36,7 @@ run_group() {
     while kill -0 "$p" 2>/dev/null; do
       if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: 00:[2-5][0-9]" "TestResults.$g.log" 2>/dev/null); then
         echo "group $g stopped (try $try): $hung"
-        pkill -KILL -f "^mono .*-xml TestResults\.$g\.xml" || true
+        kill_tree "$p"
         wait "$p" || true
         continue 2
       fi
