@@ -255,7 +255,7 @@ Public Class ucHabDokument
                 End If
 
                 fsNew = New FileStream(strFullFilename, FileMode.Create, FileAccess.Write)
-                fsNew.Write(Arr_DocFile, 0, UBound(Arr_DocFile))
+                fsNew.Write(Arr_DocFile, 0, If(frmParameter.ActionName = "POLTER", Arr_DocFile.Length, UBound(Arr_DocFile)))
                 fsNew.Close()
 
                 JalviVia.C_PrintXtra.OpenFile(strFullFilename)

@@ -310,7 +310,7 @@ Public Class HabJobs2Tests
         Assert.Equal(1, CInt(row("ID_POLTER")))
         Assert.EndsWith("_Polter 7.png", row("DOKUMENT").ToString)
         Assert.Equal(File.ReadAllBytes(photo), CType(row("DOKUMENT_FILE"), Byte()))
-        Assert.True(File.Exists(Path.Combine(_dir, row("DOKUMENT").ToString)), "the opened copy in the temp folder")
+        Assert.Equal(File.ReadAllBytes(photo), File.ReadAllBytes(Path.Combine(_dir, row("DOKUMENT").ToString))) ' the opened copy in the temp folder
     End Sub
 
     <Fact>
