@@ -66,6 +66,7 @@ Public Class F_MailNew
         _mailData.MailSubject = txtSubject.Text
         _mailData.MailBody = txtBody.Text
         _mailData.MailBodyView = Nothing
+        _mailData.CleaErrors()
         If _smtpConfig Is Nothing OrElse Not _smtpConfig.ValidData() Then
             ErrorMsg = If(_smtpConfig Is Nothing, "Keine E-Mail-Einstellungen.", _smtpConfig.ErrorMessage)
             C_MssgBox.ucMssgBox(ErrorMsg, ucMssgBoxTyp.Information, "", "")

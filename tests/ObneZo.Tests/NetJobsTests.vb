@@ -261,10 +261,21 @@ Public Class NetJobsTests
         WriteRight("VERSAND_MAIL_NO")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND (MODUL, AN, VON, BETREFF, INHALT_TEXT, IST_EMAIL, IST_BEARBEITUNG, ID_USERS, ID_ACL) VALUES " &
                                    "(N'F_Rech', N'huber@wald.example', N'buero@forst.example', N'Rechnung R-1', N'Anbei die Rechnung.', 1, 0, 1, 1)")
-        ' The queue's Email/Druck shows the mail in the dialog; the user writes a text of his own there and sends it.
-        Using MailDialog(Nothing, "Rechnung R-1", "Bitte bis Freitag zahlen.")
+        ' The queue's Email/Druck shows the mail in the dialog. Sent with the recipient cleared, it is refused; the user types
+        ' the recipient back, writes a text of his own and sends it.
+        Dim refused As String = Nothing
+        Using OnForm("F_MailNew", Sub(w)
+                                      DirectCast(Member(w, "txtTo"), TextBox).Text = ""
+                                      DirectCast(Member(w, "bSend"), Button).PerformClick()
+                                      refused = Messages()
+                                      DirectCast(Member(w, "txtTo"), TextBox).Text = "huber@wald.example"
+                                      DirectCast(Member(w, "txtBody"), TextBox).Text = "Bitte bis Freitag zahlen."
+                                      DirectCast(Member(w, "bSend"), Button).PerformClick()
+                                      If w.Visible Then w.Close()
+                                  End Sub)
             RunInNode("VERSAND_MAIL_NO", "bbiVersandMailAdd")
         End Using
+        Assert.Contains("E-Mail-Empfänger ist nicht vorhanden.", refused)
         Dim mail = Assert.Single(_smtp.Mails)
         Dim body As String = MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes(mail.Value))).HtmlBody
         Assert.Contains("Bitte bis Freitag zahlen.", body)
