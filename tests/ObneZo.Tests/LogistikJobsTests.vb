@@ -246,12 +246,25 @@ Public Class LogistikJobsTests
         ' The customer category stands for the logistics address kind customer (1); the dealer's does not.
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP) VALUES (N'KU', N'Kunde', N'KU'), (N'HA', N'Händler', N'HA')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO TSP_T_KAT_ADRESS_JALVEVIA_ADRESS (ID_T_KAT_ADRESS, ID_T_JALVEVIA_ADRESS_TYP) VALUES (1, 1), (2, 3)")
-        Dim ticked As String = Nothing
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10', N'Säge Nord', N'Säge Nord'), (N'20', N'Holz Süd', N'Holz Süd')")
+        ' The search lists the logistics customers: a customer, and a customer that is a dealer as well.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1), (2, 1), (2, 2)")
+        Dim ticked As String = Nothing, listed As New List(Of String)
         Dim failures As New List(Of Exception)
         InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 0,
             Sub(f)
                 Using tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_Adresse_Suchen)(
-                    Sub(s) ticked = String.Join(",", CType(CType(M(s, "clbcKategorie"), DevExpress.XtraEditors.CheckedListBoxControl).DataSource, IEnumerable).Cast(Of Object).Where(Function(i) CBool(CallByName(i, "IsChecked", CallType.Get))).Select(Function(i) CallByName(i, "LANG", CallType.Get))), failures)
+                    Sub(s)
+                        Dim l = CType(M(s, "clbcKategorie"), DevExpress.XtraEditors.CheckedListBoxControl)
+                        Dim gv = CType(M(s, "gvAdresse"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        ticked = String.Join(",", l.CheckedItems.Cast(Of Object).Select(Function(i) l.GetItemText(i)))
+                        ' The customers unticked, then the dealers ticked, each time Aktualisieren.
+                        For Each c In {"0:False", "1:True"}
+                            l.SetItemChecked(CInt(c.Split(":"c)(0)), CBool(c.Split(":"c)(1)))
+                            Click(s, "bbiAktualisieren")
+                            listed.Add(String.Join(",", Enumerable.Range(0, gv.DataRowCount).Select(Function(r) gv.GetRowCellValue(r, "KURZBEZEICHNUNG"))))
+                        Next
+                    End Sub, failures)
                     ' Ctrl pressed and let go in the field.
                     Try
                         GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M(M(M(f, "ucControlsALB"), "uchKunde"), "txtValue"), {New KeyEventArgs(Keys.ControlKey)})
@@ -263,6 +276,7 @@ Public Class LogistikJobsTests
             End Sub)
         If failures.Count > 0 Then Throw New Exception("in the search; messages: " & Messages(), failures(0))
         Assert.Equal("Kunde", ticked)
+        Assert.Equal({"", "Holz Süd"}, listed)
     End Sub
 
     ''' <summary>The lines of the print that the form's item pItem previews (the preview closed again).</summary>

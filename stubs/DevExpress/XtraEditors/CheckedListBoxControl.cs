@@ -26,8 +26,26 @@ namespace DevExpress.XtraEditors
             if (item != null && !string.IsNullOrEmpty(ValueMember)) return FilterItemOnProperty(item, ValueMember);
             return item;
         }
+        /// <summary>A data-bound list shows each item's CheckMember property as its tick.</summary>
+        protected override void SetItemsCore(IList value)
+        {
+            base.SetItemsCore(value);
+            if (string.IsNullOrEmpty(CheckMember)) return;
+            foreach (var item in value)
+                if (item is INotifyPropertyChanged n) { n.PropertyChanged -= ItemPropertyChanged; n.PropertyChanged += ItemPropertyChanged; }
+            ShowItemChecks();
+        }
+        void ItemPropertyChanged(object sender, PropertyChangedEventArgs e) { if (!binding && e.PropertyName == CheckMember) ShowItemChecks(); }
+        void ShowItemChecks()
+        {
+            binding = true;
+            try { for (int i = 0; i < Items.Count; i++) SetItemChecked(i, true.Equals(FilterItemOnProperty(Items[i], CheckMember))); }
+            finally { binding = false; }
+        }
+        bool binding; // ticks shown from the items or written to them are not a user's ticking
         protected override void OnItemCheck(System.Windows.Forms.ItemCheckEventArgs ice)
         {
+            if (binding) { base.OnItemCheck(ice); return; }
             if (ReadOnly) { ice.NewValue = ice.CurrentValue; return; }
             if (!adding) // an item added with its check state is not a user's ticking
             {
@@ -38,6 +56,12 @@ namespace DevExpress.XtraEditors
             }
             base.OnItemCheck(ice);
             if (Items[ice.Index] is CheckedListBoxItem c) c.CheckState = ice.NewValue;
+            else if (DataSource != null && !string.IsNullOrEmpty(CheckMember))
+            {
+                binding = true;
+                try { TypeDescriptor.GetProperties(Items[ice.Index])[CheckMember]?.SetValue(Items[ice.Index], ice.NewValue == CheckState.Checked); }
+                finally { binding = false; }
+            }
             var index = ice.Index; var state = ice.NewValue;
             BeginInvokeIfHandle(() => ItemCheck?.Invoke(this, new DevExpress.XtraEditors.Controls.ItemCheckEventArgs(index, state)));
         }
