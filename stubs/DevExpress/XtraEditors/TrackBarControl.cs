@@ -25,6 +25,8 @@ namespace DevExpress.XtraEditors
         public bool ReadOnly { get { return Properties.ReadOnly; } set { Properties.ReadOnly = value; } }
         protected override void OnMouseDown(MouseEventArgs e) { if (!ReadOnly) base.OnMouseDown(e); }
         protected override bool ProcessCmdKey(ref Message msg, Keys keyData) { return ReadOnly || base.ProcessCmdKey(ref msg, keyData); }
+        /// <summary>A value outside the range is kept within it.</summary>
+        public new int Value { get { return base.Value; } set { base.Value = Math.Max(Minimum, Math.Min(Maximum, value)); } }
         public object EditValue
         {
             get { return editValue; }
