@@ -18,7 +18,7 @@ Public Class ucAppAussehen
         MidetorLocCore.C_Loc.LoadFormStrings(Me, True)
         ' colString must be loaded before ValueData and RefreshUserLayout run, because the
         ' Localize_ functions and SetFontCaptionValue read from it. Any new colString lookup needs
-        ' its id added to this list.
+        ' its id added to this list and to the one in RefreshUserLayout.
         colString = MidetorLocCore.C_Loc.LoadColString(1, "4498,4499,4648,4649,4650,4651,4493", "")
         '######
         '##### Setup Data
@@ -60,6 +60,8 @@ Public Class ucAppAussehen
     End Sub
 
     Sub RefreshUserLayout()
+        ' The licence-only dialog refreshes this page without Run: its strings are loaded here then.
+        If colString Is Nothing Then colString = MidetorLocCore.C_Loc.LoadColString(1, "4498,4499,4648,4649,4650,4651,4493", "")
         RefreshUserLayout(True, False)
     End Sub
     Sub PreloadDefaultLayout()

@@ -108,10 +108,11 @@ Public Class ObneZoStartTests
     Public Sub StartPath_MasterPasswordAndSeedLogin_ShowTheLicenceDialog_WithoutAKeyNoMainWindow()
         ' The ini names the fresh database (master-password mode, no record of this machine): the start asks for the
         ' master password and stores the machine's record; the login as ADMIN meets the licence check: the licence dialog
-        ' on its licence page alone. Closed without a key, the login is refused (the login stays); closed, the program ends.
+        ' on its licence page alone; Bearbeiten, then Abbrechen, and it stays. Closed without a key, the login is refused
+        ' (the login stays); closed, the program ends.
         DorlaVex.C_Data.Instance(_connStr)
         Dim login As String = WfpLocCore.C_Loc.LoadColString(0, "156", "DE").Item("156") ' F_Login's title
-        Dim [step] As Integer = 0, licence As List(Of String) = Nothing, exitCode As Integer
+        Dim [step] As Integer = 0, licence As List(Of String) = Nothing, exitCode As Integer, failed As Boolean = False
         RunExe(Ini(), Nothing, Function()
                                    Select Case [step]
                                        Case 0 : If X11Windows.TypeKeys("Master-Passwort", "Forst-Master1" & vbCr) Then [step] = 1
@@ -120,13 +121,16 @@ Public Class ObneZoStartTests
                                        Case 3 : If X11Windows.Click(login, login) Then [step] = 4 ' its OK button bears the title
                                        Case 4
                                            licence = X11Windows.Texts("Einstellungen")
-                                           If licence.Count > 0 Then X11Windows.CloseWindows("Einstellungen") : [step] = 5
-                                       Case 5 : If X11Windows.Texts("Einstellungen").Count = 0 AndAlso X11Windows.CloseWindows(login) > 0 Then [step] = 6
+                                           If licence.Count > 0 AndAlso X11Windows.ClickAt("Einstellungen", 20, 36) Then [step] = 5 ' the ribbon's Bearbeiten
+                                       Case 5 : If X11Windows.ClickAt("Einstellungen", 247, 36) Then [step] = 6 ' its Abbrechen
+                                       Case 6 : If X11Windows.CloseWindows("Einstellungen") > 0 Then [step] = 7
+                                       Case 7 : If X11Windows.Texts("Einstellungen").Count = 0 AndAlso X11Windows.CloseWindows(login) > 0 Then [step] = 8
                                    End Select
-                                   Return False
+                                   failed = failed OrElse [step] >= 5 AndAlso X11Windows.Texts("Fehler").Count > 0 ' the unhandled-exception window
+                                   Return failed
                                End Function, exitCode)
 
-        Assert.True([step] = 6, "at step " & [step] & ", messages: " & File.ReadAllText(_log))
+        Assert.True([step] = 8 AndAlso Not failed, "at step " & [step] & If(failed, " (unhandled exception)", "") & ", messages: " & File.ReadAllText(_log))
         Assert.Contains("Licence$", licence)
         Assert.DoesNotContain("Allgemein$", licence)
         Assert.Equal(0, exitCode)

@@ -171,4 +171,34 @@ Friend Module X11Windows
                               End Sub)
         Return clicked
     End Function
+
+    ''' <summary>Clicks at the point (x, y) of the top-level window whose title starts with titleStart: button 1 pressed
+    ''' and released in the topmost shown window under that point, as the X server sends a click; whether there was one.</summary>
+    Friend Function ClickAt(titleStart As String, x As Integer, y As Integer) As Boolean
+        Return OnWindows(titleStart, Sub(d, w)
+                                         Dim target As IntPtr = w, px As Integer = x, py As Integer = y, deeper As Boolean = True
+                                         Dim attributes As IntPtr = Marshal.AllocHGlobal(256)
+                                         Try
+                                             While deeper
+                                                 deeper = False
+                                                 Dim kids = Children(d, target)
+                                                 kids.Reverse() ' the topmost first
+                                                 For Each c In kids
+                                                     If XGetWindowAttributes(d, c, attributes) = 0 OrElse Marshal.ReadInt32(attributes, 92) <> 2 Then Continue For
+                                                     Dim cx As Integer = Marshal.ReadInt32(attributes, 0), cy As Integer = Marshal.ReadInt32(attributes, 4)
+                                                     If px < cx OrElse py < cy OrElse px >= cx + Marshal.ReadInt32(attributes, 8) OrElse py >= cy + Marshal.ReadInt32(attributes, 12) Then Continue For
+                                                     target = c : px -= cx : py -= cy : deeper = True
+                                                     Exit For
+                                                 Next
+                                             End While
+                                         Finally
+                                             Marshal.FreeHGlobal(attributes)
+                                         End Try
+                                         For Each type In {6, 4, 5} ' MotionNotify (the pointer comes over it), ButtonPress, ButtonRelease
+                                             Dim ev As New XInputEvent With {.type = type, .send_event = 1, .display = d, .window = target, .root = XDefaultRootWindow(d),
+                                                 .x = px, .y = py, .state = If(type = 5, &H100, 0), .code = If(type = 6, 0, 1), .same_screen = 1}
+                                             XSendEvent(d, target, True, New IntPtr(If(type = 6, 64, If(type = 4, 4, 8))), ev)
+                                         Next
+                                     End Sub) > 0
+    End Function
 End Module
