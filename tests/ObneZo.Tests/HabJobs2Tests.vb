@@ -303,6 +303,7 @@ Public Class HabJobs2Tests
                     Using pick = PickFile(photo)
                         menu.Items(item).GenerateClickEvent()
                     End Using
+                    If item = 0 Then Assert.IsAssignableFrom(Of Drawing.Image)(pe.EditValue) ' the first document shown in the picture
                 Next
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)

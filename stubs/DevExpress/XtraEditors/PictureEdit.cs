@@ -39,12 +39,13 @@ namespace DevExpress.XtraEditors
         public RepositoryItemPictureEdit Properties { get; } = new RepositoryItemPictureEdit();
         /// <summary>A vector image (kept; the stand-in draws no SVG).</summary>
         public DevExpress.Utils.Svg.SvgImage SvgImage { get; set; }
-        /// <summary>An image, or the bytes of one (as a database column gives them).</summary>
+        /// <summary>An image, or the bytes of one (as a database column gives them); bytes that are no image show none.</summary>
         public object EditValue
         {
             get { return Image; }
-            set { Image = value is byte[] b && b.Length > 0 ? Image.FromStream(new System.IO.MemoryStream(b)) : value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); }
+            set { Image = value is byte[] b && b.Length > 0 ? FromBytes(b) : value as Image; EditValueChanged?.Invoke(this, EventArgs.Empty); }
         }
+        static Image FromBytes(byte[] b) { try { return Image.FromStream(new System.IO.MemoryStream(b)); } catch (ArgumentException) { return null; } }
         System.Windows.Forms.ToolTip toolTip;
         string toolTipText = "";
         /// <summary>The text shown when the mouse rests on the picture.</summary>

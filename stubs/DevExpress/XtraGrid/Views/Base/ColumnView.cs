@@ -273,12 +273,18 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Raised when the view gets a new data source.</summary>
         public event EventHandler RowCountChanged;
         bool hadRows;
-        /// <summary>Rows where there were none: the focus comes to a row, which (without multi-select) is the selection.</summary>
+        /// <summary>Rows where there were none: the focus comes from no row (InvalidRowHandle) to a row, which (without
+        /// multi-select) is the selection.</summary>
         protected internal override void OnDataSourceChanged()
         {
             base.OnDataSourceChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty);
-            if (RowCount > 0 && !hadRows) OnFocusedRowSelection();
+            bool arrived = RowCount > 0 && !hadRows;
             hadRows = RowCount > 0;
+            if (!arrived) return;
+            int h = FocusedRowHandle;
+            FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(DevExpress.XtraGrid.GridControl.InvalidRowHandle, h));
+            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(h, GetRow(h)));
+            OnFocusedRowSelection();
         }
         public event ValidateRowEventHandler ValidateRow;
         bool validatingRow;
