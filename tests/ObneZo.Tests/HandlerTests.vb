@@ -193,6 +193,8 @@ Public Class HandlerTests
                                          CType(Field(f, "gvAbr"), DevExpress.XtraGrid.Views.Base.ColumnView).FocusInvalidRow()
                                          Field(f, "gvAbr").FocusedRowHandle = 0
                                          Field(f, "gvMain").FocusedRowHandle = 0
+                                     Else
+                                         Field(f, "gvMain").FindFilterText = "xyz" ' a search in the invoice list that finds none
                                      End If
                                      ask.Start()
                                      CType(Field(f, "bbiFixpreis"), DevExpress.XtraBars.BarButtonItem).PerformClick()
