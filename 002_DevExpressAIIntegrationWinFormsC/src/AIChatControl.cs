@@ -364,6 +364,7 @@ namespace DevExpress.AIIntegration.WinForms.Chat {
         }
 
         protected override void OnHandleCreated(EventArgs e) {
+            base.OnHandleCreated(e);
             EnsureInitialized();
         }
 
