@@ -103,11 +103,13 @@ namespace DevExpress.Accessibility {
         }
 
         /// <summary>
-        /// Assumes the owner is a MemoEdit, as reported by GetChildrenInfo.
+        /// Adds the scroll bars only when the owner is a MemoEdit, as reported by GetChildrenInfo.
         /// </summary>
         protected override void OnChildrenCountChangedCore() {
             base.OnChildrenCountChangedCore();
             MemoEdit edit = Item.OwnerEdit as MemoEdit;
+            if(edit == null)
+                return;
             Children.Add(new ScrollBarAccessible(edit.scrollHelper.HScroll));
             Children.Add(new ScrollBarAccessible(edit.scrollHelper.VScroll));
         }
@@ -234,7 +236,7 @@ namespace DevExpress.Accessibility {
                 if(Item.IsPasswordBox)
                     return null;
 
-                IChildAccessibleInfoProvider childAccessibleInfo = TextEdit.Parent as IChildAccessibleInfoProvider;
+                IChildAccessibleInfoProvider childAccessibleInfo = TextEdit?.Parent as IChildAccessibleInfoProvider;
                 return childAccessibleInfo != null ? childAccessibleInfo.GetAccessibleValue(TextEdit, base.Value) : base.Value;
             }
             set {
