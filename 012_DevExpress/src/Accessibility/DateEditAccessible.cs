@@ -19,7 +19,7 @@ namespace DevExpress.Accessibility {
                     return DateEdit.Calendar.DateTime.ToLongDateString();
                 // While the touch popup is open its calendar holds the pending date, which can
                 // differ from the committed value.
-                if(DateEdit.IsPopupOpen) {
+                if(DateEdit != null && DateEdit.IsPopupOpen) {
                     DevExpress.XtraEditors.Popup.TouchPopupDateEditForm form = DateEdit.PopupForm as DevExpress.XtraEditors.Popup.TouchPopupDateEditForm;
                     if(form != null) {
                         TouchCalendar calendar = form.TouchCalendar;
