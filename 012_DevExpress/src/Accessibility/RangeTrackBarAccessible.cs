@@ -22,7 +22,9 @@ namespace DevExpress.Accessibility {
         
         public override string Value {
             get {
-                TrackBarRange range = RangeTrackBar.Value;
+                RangeTrackBarControl edit = RangeTrackBar;
+                if(edit == null) return string.Empty;
+                TrackBarRange range = edit.Value;
                 return string.Concat(range.Minimum, " - ", range.Maximum);
             }
         }
