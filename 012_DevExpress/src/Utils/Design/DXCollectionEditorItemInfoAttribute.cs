@@ -19,7 +19,7 @@ namespace DevExpress.Utils.Design {
         /// Keying TypeId on the item type's full name keeps several attributes on one target
         /// distinct, so each item type survives as a separate entry.
         /// </summary>
-        public override object TypeId { get { return Type.FullName; } }
+        public override object TypeId { get { return Type != null ? (object)Type.FullName : base.TypeId; } }
         public string Image { get; set; }
         public string ImageUri { get; set; }
         public string DisplayName { get; set; }
