@@ -420,7 +420,9 @@ namespace DevExpress.Utils.Design {
             Rectangle rect = PlacementHelper.Arrange(clientSize, info.Bounds, ContentAlignment.MiddleCenter);
             Rectangle glyphRect = PlacementHelper.Arrange(info.SvgImageSize, rect, ContentAlignment.MiddleLeft);
             ISvgPaletteProvider palette = GetSvgImagePalette(info.State);
-            info.Graphics.DrawImage(info.SvgImage.Render(glyphRect.Size, palette), glyphRect);
+            using(Image image = info.SvgImage.Render(glyphRect.Size, palette)) {
+                info.Graphics.DrawImage(image, glyphRect);
+            }
         }
         ISvgPaletteProvider GetSvgImagePalette(ObjectState state) {
             ISvgPaletteProvider palette = SvgPaletteHelper.GetSvgPalette(Provider, state);
