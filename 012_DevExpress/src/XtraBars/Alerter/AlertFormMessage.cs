@@ -30,7 +30,7 @@ namespace DevExpress.XtraBars.Alerter {
 				loc.Y = CurrentScreen.WorkingArea.Top;
 			// Only reached when the point lies below the working area; the form is then moved up
 			// to sit on the bottom edge.
-			if (loc.Y > CurrentScreen.WorkingArea.Bottom)
+			if (loc.Y + Size.Height > CurrentScreen.WorkingArea.Bottom)
 				loc.Y = CurrentScreen.WorkingArea.Bottom - Size.Height;
 			return loc;
         }
