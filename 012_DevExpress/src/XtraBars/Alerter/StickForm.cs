@@ -35,11 +35,11 @@ namespace DevExpress.XtraBars.Alerter
         {
             if (DefaultStickLength == 0)
             {
-                return true;
+                return false;
             }
             if (LockLocationUpdate)
             {
-                return true;
+                return false;
             }
             // WINDOWPOS starts with two handles, so x, y, cx, cy follow at IntPtr.Size*2 (offsets
             // 16-28 on 64-bit).
