@@ -45,7 +45,7 @@ namespace DevExpress.XtraEditors {
             // deltaFromEnd 1 is the newest value. In the example above it gives slot 0 (4), and 2
             // gives slot 2 (3). NaN when it reaches past Count.
             int i = Index - deltaFromEnd < 0 ? Count + Index - deltaFromEnd : Index - deltaFromEnd;
-            if(i < 0) return float.NaN;
+            if(i < 0 || deltaFromEnd > Count) return float.NaN;
             return Values[i];
         }
     }
