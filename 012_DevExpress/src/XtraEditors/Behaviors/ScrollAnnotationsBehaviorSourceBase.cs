@@ -89,6 +89,7 @@ namespace DevExpress.XtraEditors.Behaviors {
 		/// </summary>
 		void IScrollAnnotationsBehaviorSource.Release() {
 			ResetData(properties);
+			UnsubscribeProperties(properties);
 			UnsubscribeScrollEvents(GetScroll());
 			UnsubscribeSourceEvents();
 			properties = null;
