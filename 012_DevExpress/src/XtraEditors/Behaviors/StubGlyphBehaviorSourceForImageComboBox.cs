@@ -66,7 +66,7 @@ namespace DevExpress.XtraEditors.Behaviors {
                     // ImageIndex assumes the handler adds exactly one image per call. If it adds
                     // none, the item points at the previous image, or at -1 when the collection is
                     // empty.
-                    InternalEvent(imageComboBoxEdit, new StubGlyphEventArgs(image => imageCollection.Images.Add(image), imageComboBoxEdit.LookAndFeel, localItem.Value.ToString(), imageComboBoxEdit.ScaleDPI));
+                    InternalEvent(imageComboBoxEdit, new StubGlyphEventArgs(image => imageCollection.Images.Add(image), imageComboBoxEdit.LookAndFeel, (localItem.Value ?? string.Empty).ToString(), imageComboBoxEdit.ScaleDPI));
                     localItem.ImageIndex = imageCollection.Images.Count - 1;
                 }
             }
