@@ -23,7 +23,7 @@ namespace DevExpress.XtraEditors.ButtonPanel {
                 tabNavButtonPainter.UpdateInfo(this);
             Size defaultMinSize = base.CalcMinSize(cache, painter);
             if(Button is BaseNavigationButton) {
-                DevExpress.Skins.SkinPaddingEdges backgroundPadding = tabNavButtonPainter.GetBackgroundPadding(cache);
+                DevExpress.Skins.SkinPaddingEdges backgroundPadding = tabNavButtonPainter?.GetBackgroundPadding(cache) ?? DevExpress.Skins.SkinPaddingEdges.Empty;
                 // Navigation buttons reserve the background padding height in their minimum size;
                 // Calc later takes it back off the bound height and shifts the button down by the
                 // top padding.
