@@ -135,8 +135,8 @@ namespace DevExpress.XtraEditors.Calendar {
             // A radial element is drawn as an SVG rendered at the circle's exact size, so it keeps
             // its round shape instead of being stretched like a skin image.
             if (isRadialElement) {
-				Bitmap bitmap = element.Element.RenderSvgToBitmap(element.Bounds.Size, element.ImageIndex);
-                info.Cache.DrawImageUnscaled(bitmap, element.Bounds.Location);
+				using(Bitmap bitmap = element.Element.RenderSvgToBitmap(element.Bounds.Size, element.ImageIndex))
+                    info.Cache.DrawImageUnscaled(bitmap, element.Bounds.Location);
                 return;
             }
             ObjectPainter.DrawObject(info.Cache, SkinElementPainter.Default, element);
