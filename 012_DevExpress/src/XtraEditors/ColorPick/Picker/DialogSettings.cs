@@ -51,13 +51,13 @@ namespace DevExpress.XtraEditors.ColorPick.Picker {
 			}
 		}
 		/// <summary>
-		/// Absolute gap between the height of str and a scaled 14-pixel line. Text 17 px high
-		/// against 14 gives 3, and text 11 px high also gives 3.
+		/// How far the height of str exceeds a scaled 14-pixel line. Text 17 px high
+		/// against 14 gives 3, and text 11 px high gives 0.
 		/// </summary>
 		protected virtual int CalcDifferenceSize(GraphicsInfo ginfo, string str, Font font, ScaleHelper scaleDPI) {
 			int defaultHeight = scaleDPI.ScaleHLine(14);
 			int textHeight = ginfo.Cache.CalcTextSize(str, font).ToSize().Height;
-			return Math.Max(0, Math.Abs(textHeight - defaultHeight));
+			return Math.Max(0, textHeight - defaultHeight);
 		}
 		private void Scale(ScaleHelper scaleDPI) {
 			Init();
