@@ -25,7 +25,7 @@ namespace DevExpress.XtraEditors.Controls{
 	}
 	/// <summary>
 	/// Starts one background load at a time; a new Load aborts the previous one, and the Loaded or
-	/// Reset event is raised when each load ends.
+	/// Reset event is raised when the current load ends.
 	/// </summary>
 	public class BackgroundImageLoader : IDisposable {
 		CancellationTokenSource cancellationTokenSource;
@@ -83,8 +83,10 @@ namespace DevExpress.XtraEditors.Controls{
 				finally {
 					// Raised before the token source is cleared, so handlers still see Loading as
 					// true and the cancelled flag is read from this load's own source.
-					RaiseLoadedOrReset(resultCore, cts);
-					DisposeHelper.Dispose(ref cancellationTokenSource);
+					if(cancellationTokenSource == cts) {
+						RaiseLoadedOrReset(resultCore, cts);
+						DisposeHelper.Dispose(ref cancellationTokenSource);
+					}
 				}
 			}
 		}
