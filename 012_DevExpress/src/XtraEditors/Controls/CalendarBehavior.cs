@@ -201,7 +201,7 @@ namespace DevExpress.XtraEditors.Controls {
 			Selection.BeginUpdate();
 			try {
 				Selection.Clear();
-				AdjustRange(range);
+				range = AdjustRange(range);
 				Selection.Add(range);
 			} finally {
 				Selection.EndUpdate();
