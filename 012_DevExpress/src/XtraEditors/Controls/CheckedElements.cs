@@ -185,6 +185,7 @@ namespace DevExpress.XtraEditors.Controls {
                     FormatType = DevExpress.Utils.FormatType.DateTime;
                     FormatString = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern;
                     return;
+                case TypeCode.Byte:
                 case TypeCode.SByte:
                 case TypeCode.Decimal:
                 case TypeCode.Double:
