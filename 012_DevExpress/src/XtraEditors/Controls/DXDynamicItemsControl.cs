@@ -253,9 +253,9 @@ namespace DevExpress.XtraEditors.Controls {
                 if(object.Equals(value, DynamicItemsControl.InvalidValue)) return value;
                 DateTime dt = Convert.ToDateTime(value);
                 dt = dt.AddMonths(-1);
-                // The compare uses the full DateTime, so a day-of-month later than MinValue's can
-                // still be in range after stepping back a month.
-                if(dt < this.MinValue) return DynamicItemsControl.InvalidValue;
+                // The compare uses the first day of MinValue's month, so any day-of-month in that
+                // month is still in range after stepping back a month.
+                if(dt < (DateTime)this.MinValueItem) return DynamicItemsControl.InvalidValue;
                 return dt;
             }
             catch (Exception) {
@@ -268,7 +268,7 @@ namespace DevExpress.XtraEditors.Controls {
                 DateTime dt = Convert.ToDateTime(value);
                 dt = dt.AddMonths(1);
                 // Same edge rule as GetPrevValue, but checked against MaxValue.
-                if(dt > MaxValue) return DynamicItemsControl.InvalidValue;
+                if(new DateTime(dt.Year, dt.Month, 1) > MaxValue) return DynamicItemsControl.InvalidValue;
                 return dt;
             }
             catch (Exception) {
@@ -362,7 +362,7 @@ namespace DevExpress.XtraEditors.Controls {
                 OnPropertiesChanged();
             }
         }
-        DateTime maxValue;
+        DateTime maxValue = DateTime.MaxValue;
         bool ShouldSerializeMaxValue() { return this.MaxValue != DateTime.MaxValue; }
         [DXCategory("Behavior"), Description(""), RefreshProperties(RefreshProperties.All)]
         public DateTime MaxValue {
