@@ -204,16 +204,17 @@ namespace DevExpress.XtraEditors.Controls {
             return null;
         }
         /// <summary>
-        /// Returns the item before the first one that overflows the content bottom; null when every
-        /// item fits or the very first overflows.
+        /// Returns the item before the first one that overflows the content bottom, or the lowest
+        /// item when every item fits; null when the very first overflows.
         /// </summary>
         public DynamicItemsControlItemInfo GetLastVisibleItem() {
-            DynamicItemsControlItemInfo prev = null;
+            DynamicItemsControlItemInfo prev = null, lowest = null;
             foreach(DynamicItemsControlItemInfo item in Items) {
                 if(ContentRect.Bottom < item.Bounds.Bottom) return prev;
                 prev = item;
+                if(lowest == null || lowest.Bounds.Bottom < item.Bounds.Bottom) lowest = item;
             }
-            return null;
+            return lowest;
         }
 
         protected object GetNextValue(object value) {
