@@ -19,9 +19,9 @@ namespace DevExpress.XtraEditors.Controls {
 			CalendarNavigationButtonViewInfo viLeft = CreateNavigationButton(null, CalendarNavigationButtonPredefines.Left);
 			viLeft.CalendarInfo = this;
 			Size sz1 = viLeft.CalcBestSize();
-			// Both probes are built with the Left kind, so the returned size is the best size of
-			// that one kind.
-			CalendarNavigationButtonViewInfo viRight = CreateNavigationButton(null, CalendarNavigationButtonPredefines.Left);
+			// The probes are built with the Left and Right kinds, so the returned size fits both
+			// buttons.
+			CalendarNavigationButtonViewInfo viRight = CreateNavigationButton(null, CalendarNavigationButtonPredefines.Right);
 			viRight.CalendarInfo = this;
 			Size sz2 = viRight.CalcBestSize();
 			return new Size(Math.Max(sz2.Width, sz1.Width), Math.Max(sz2.Height, sz1.Height));
