@@ -136,9 +136,11 @@ namespace DevExpress.XtraEditors.Controls {
 			}
 			public bool IsAlive { get { return imageRef.IsAlive; } }
 			public override bool Equals(object obj) {
+				if(ReferenceEquals(obj, this)) return true;
 				SliderContextButtonsInfo info = obj as SliderContextButtonsInfo;
 				if(info == null || info.hashCode != this.hashCode) return false;
-				return info.IsAlive && this.IsAlive;
+				object target = imageRef.Target;
+				return target != null && ReferenceEquals(target, info.imageRef.Target);
 			}
 		}
 	}
