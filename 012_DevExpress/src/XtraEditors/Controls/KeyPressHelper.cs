@@ -27,7 +27,7 @@ namespace DevExpress.XtraEditors.Controls {
                 this.selectionLength = this.text.Length - selectionStart;
             }
             this.maxLength = maxLength;
-            this._char = text.Length > 0 ? text[text.Length - 1] : '\0';
+            this._char = !string.IsNullOrEmpty(text) ? text[text.Length - 1] : '\0';
             // These snapshots keep the state from before any ProcessChar call, for
             // IsNullInputAction and PrevSelectionLength.
             this.prevText = this.text;
