@@ -14,7 +14,7 @@ namespace DevExpress.XtraEditors.Controls {
 		}
 		public string Text { get { return args.Text; } }
 		/// <summary>
-		/// Can be null after a cancel or once the weakly held criteria are collected.
+		/// Can be null after a cancel or when no criteria were built.
 		/// </summary>
 		public DevExpress.Data.Filtering.CriteriaOperator AutoSearchCriteria { get { return args.GetAutoSearchCriteria(); } }
 	}

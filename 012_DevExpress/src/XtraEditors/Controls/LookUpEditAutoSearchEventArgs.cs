@@ -15,6 +15,7 @@ namespace DevExpress.XtraEditors.Controls {
 	public class LookUpEditAutoSearchEventArgs : LookUpEditSearchHighlightEventArgs {
 		readonly IAutoSearchClient autoSearchClient;
 		WeakReference<CriteriaOperator> criteriaRef;
+		CriteriaOperator criteria;
 
 		internal LookUpEditAutoSearchEventArgs(IAutoSearchClient autoSearchClient, string text, string editorText)
 			: base(text, editorText) {
@@ -26,15 +27,15 @@ namespace DevExpress.XtraEditors.Controls {
 
 		[Browsable(false), EditorBrowsable(EditorBrowsableState.Never)]
 		protected internal CriteriaOperator GetAutoSearchCriteria() {
-			// The criteria are held weakly, so this can return null once they are collected even
-			// without a cancel.
+			// The criteria are also held strongly, so this returns null only after a cancel or
+			// when no criteria were built.
 			return criteriaRef == null || !criteriaRef.TryGetTarget(out var result) ? null : result;
 		}
 		/// <summary>
-		/// Only a cancel clears the reference; a collected target still counts as not cancelled.
+		/// Only a cancel clears the reference.
 		/// </summary>
 		protected internal bool IsAutoSearchCancelled { get { return criteriaRef == null; } }
-		protected override void CancelCore() { base.CancelCore(); criteriaRef = null; }
+		protected override void CancelCore() { base.CancelCore(); criteriaRef = null; criteria = null; }
 
 		public void SetParameters(FindPanelParserKind kind = FindPanelParserKind.Default, FilterCondition condition = FilterCondition.Default) {
 			SetParametersCore(null, Text, kind, condition);
@@ -62,6 +63,7 @@ namespace DevExpress.XtraEditors.Controls {
 			this.highlighter = findHighlighter;
 			// Wraps the find highlighter so columns outside the filter get no highlight.
 			if(findHighlighter != null && columnFilter != null) this.highlighter = (displayText, field) => columnFilter(field) ? findHighlighter(displayText, field) : null;
+			this.criteria = criteria;
 			this.criteriaRef = new WeakReference<CriteriaOperator>(criteria);
 		}
 	}
