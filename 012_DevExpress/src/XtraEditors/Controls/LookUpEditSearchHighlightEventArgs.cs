@@ -127,9 +127,9 @@ namespace DevExpress.XtraEditors.Controls {
 		}
 		public void SetHighlightRange(Func<string, string, DisplayTextHighlightRange?> getRangeFromDisplayTextAndFieldName) {
 			if(SetNoHighlight(getRangeFromDisplayTextAndFieldName)) return;
-			// Note the argument order: the callback receives the field name first, then the
-			// display text.
-			SetHighlightRanges((displayText, fieldName) => Ranges(getRangeFromDisplayTextAndFieldName(fieldName, displayText)));
+			// Note the argument order: the callback receives the display text first, then the
+			// field name.
+			SetHighlightRanges((displayText, fieldName) => Ranges(getRangeFromDisplayTextAndFieldName(displayText, fieldName)));
 		}
 		public void SetHighlightRanges(Func<string, string, DisplayTextHighlightRange[]> getRangesFromDisplayTextAndFieldName) {
 			highlighter = getRangesFromDisplayTextAndFieldName;
