@@ -137,7 +137,10 @@ namespace DevExpress.XtraEditors.Controls {
 					dataObject.SetImage(SourceControlImage);
 					DevExpress.Data.Utils.SafeClipboardWin.Instance.SetDataObject(dataObject.ToPortable(), true);
 				}
-				catch { }
+				catch {
+					XtraMessageBox.Show(Localizer.Active.GetLocalizedString(StringId.PictureEditCopyImageError), Localizer.Active.GetLocalizedString(StringId.CaptionError),
+						MessageBoxButtons.OK, MessageBoxIcon.Error);
+				}
 			}
 		}
 		protected internal Image ClipboardImage {
