@@ -387,7 +387,7 @@ namespace DevExpress.XtraEditors.Controls {
         #region ICloneable Members
         public virtual object Clone() {
             // A shallow copy: Value and Tag objects are shared with the original.
-            return new RadioGroupItem(Value, Description, Enabled, Tag);
+            return new RadioGroupItem(Value, Description, Enabled, Tag, AccessibleName);
         }
         #endregion
         protected virtual void ItemChanged() {
