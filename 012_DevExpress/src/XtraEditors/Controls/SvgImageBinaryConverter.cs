@@ -88,7 +88,7 @@ namespace DevExpress.XtraEditors.Controls {
 					start = index;
 					return true;
 				}
-				begin = index + candidate.Length;
+				begin = index + 1;
 			}
 			start = 0;
 			return false;
@@ -100,7 +100,7 @@ namespace DevExpress.XtraEditors.Controls {
 				if(index < 0) break;
 				if(Match(bytes, index, candidate))
 					return true;
-				end = index - candidate.Length;
+				end = index - 1;
 			}
 			return false;
 		}
