@@ -34,9 +34,9 @@ using DevExpress.Utils.Drawing.Animation;
         /// </summary>
         protected internal virtual void OnTodayCaptionButtonClick(object sender, EventArgs e) {
             if(View == DateEditCalendarViewType.MonthInfo) {
-                // Only the month number is compared, so a selected date in the same month of
-                // another year takes this branch and skips the slide animation.
-                if(SelectedDate.Month == Calendar.GetTodayDate().Month) {
+                // Both year and month are compared, so only a selected date in today's month
+                // takes this branch and skips the slide animation.
+                if(SelectedDate.Month == Calendar.GetTodayDate().Month && SelectedDate.Year == Calendar.GetTodayDate().Year) {
                     SelectedDate = GetTodayButtonValue();
                     // This branch returns early so the click event is raised once, not again
                     // below.
