@@ -216,6 +216,8 @@ namespace DevExpress.XtraEditors {
         /// next use.
         /// </summary>
         protected virtual void OnAppearanceChanged(object sender, EventArgs e) {
+            if(smallLabelFont != null)
+                smallLabelFont.Dispose();
             smallLabelFont = null;
             OnChanged();
         }
