@@ -395,11 +395,10 @@ namespace DevExpress.XtraEditors {
                 }
                 return;
             }
-            // Any type not matched above falls through to the year branch. The start keeps its own
-            // month and day, so year ticks repeat the visible start's calendar day rather than
-            // January 1.
-            currMin = currMin.Date;
-            currMax = currMax.Date;
+            // Any type not matched above falls through to the year branch. The start is moved to
+            // January 1, so year ticks fall on year boundaries.
+            currMin = new DateTime(currMin.Year, 1, 1);
+            currMax = new DateTime(currMax.Year, 1, 1);
             // A year counts as 366 days here, for the same reason months count as 31.
             int realDetriment2 = Math.Max((int)Math.Ceiling(delta.TotalDays / 366d), ra.Ruler.MeasureScale);
             long realDetrimentTicks2 = TimeSpan.TicksPerDay * 366L * realDetriment2;
