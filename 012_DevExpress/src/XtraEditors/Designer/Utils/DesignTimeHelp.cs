@@ -27,7 +27,7 @@ namespace DevExpress.XtraEditors.Designer.Utils {
 				Type helpServiceType = GetHelpServiceType();
 				DXHelpKeyword = GetDXHelpKeyword(helpServiceType);
 				ShowHelp = CreateShowHelpDelegate(helpServiceType);
-				isInitialized = true;
+				isInitialized = ShowHelp != null;
 			}
 			catch { }
 #pragma warning restore DX1003
@@ -124,6 +124,7 @@ namespace DevExpress.XtraEditors.Designer.Utils {
 			IHelpService helpService = serviceProvider.GetService(typeof(IHelpService)) as IHelpService;
 			if(helpService != null) {
 				helpService.RemoveContextAttribute(DXHelpKeyword, actualKeyword);
+				actualKeyword = null;
 			}
 		}
 		public static void Show(IServiceProvider serviceProvider, GridItem gridItem) {
