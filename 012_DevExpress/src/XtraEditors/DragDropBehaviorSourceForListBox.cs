@@ -98,8 +98,9 @@ namespace DevExpress.XtraEditors {
 					if(!dataView.AllowNew) return false;
 					if(dataRow.Table == dataView.Table) return true;
 					// A row from another table is accepted only when each column lines up by
-					// position, type and name. The loop runs over the source table's columns, so a
-					// target with fewer columns throws here.
+					// position, type and name. A target with fewer columns than the source is
+					// refused.
+					if(dataRow.Table.Columns.Count > dataView.Table.Columns.Count) return false;
 					for(int i = 0; i < dataRow.Table.Columns.Count; i++) {
 						DataColumn column = dataRow.Table.Columns[i];
 						DataColumn dvColumn = dataView.Table.Columns[i];
@@ -337,9 +338,9 @@ namespace DevExpress.XtraEditors {
 					}
 			}
 			else {
-				// Items from another list are inserted one after another at the same index, and
+				// Items from another list are inserted last to first at the same index, and
 				// deletion from the source does not shift positions in the target.
-				for(int i = 0; i < dragObjectsCache.Count; i++) {
+				for(int i = dragObjectsCache.Count - 1; i >= 0; i--) {
 					targetDS.Insert(destIndex, dragObjectsCache[i]);
 					if(sourceAllowDelete) sourceDS.Delete(dragObjectsCache[i]);
 				}
