@@ -100,9 +100,9 @@ namespace DevExpress.XtraEditors.Drawing {
         }
         protected virtual Color GetLinkColor(ListBoxItemObjectInfoArgs e) {
             Color color = e.ViewInfo.LinkColor;
-            // Items that are not selected get the system HighlightText color as the link color.
-            // Only selected items keep the view info's LinkColor.
-            if((e.ItemState & DrawItemState.Selected) != DrawItemState.Selected)
+            // Selected items get the system HighlightText color as the link color.
+            // Only items that are not selected keep the view info's LinkColor.
+            if((e.ItemState & DrawItemState.Selected) == DrawItemState.Selected)
                 color = LookAndFeelHelper.GetSystemColor(e.ViewInfo.LookAndFeel, SystemColors.HighlightText);
             return color;
         }
