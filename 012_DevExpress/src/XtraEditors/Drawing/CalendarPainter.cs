@@ -80,9 +80,9 @@ namespace DevExpress.XtraEditors.Drawing {
         public virtual void DrawCalendarsSwitchState(CalendarControlInfoArgs e) {   
             GraphicsClipState state = e.Cache.ClipInfo.SaveAndSetClip(e.ViewInfo.CalendarsClientBounds);
             try {
-                // Popup and SwitchToRight slide horizontally. Every other switch type zooms or
+                // SwitchToLeft and SwitchToRight slide horizontally. Every other switch type zooms or
                 // fades in and out.
-                if(e.ViewInfo.SwitchType == SwitchStateType.Popup || e.ViewInfo.SwitchType == SwitchStateType.SwitchToRight)
+                if(e.ViewInfo.SwitchType == SwitchStateType.SwitchToLeft || e.ViewInfo.SwitchType == SwitchStateType.SwitchToRight)
                     DrawHorizontalSwitchState(e);
                 else 
                     DrawSwitchInOut(e);
@@ -177,7 +177,7 @@ namespace DevExpress.XtraEditors.Drawing {
             bool useVirtualGrid = e.ViewInfo.Calendar.UseDirectXPaint;
             float deltaF = e.ViewInfo.AnimatedContentProgress * width;
             CalendarScrollInfo scrollInfo = new CalendarScrollInfo();
-            // Every switch type except SwitchToRight moves forward, and Popup also reaches here.
+            // Every switch type except SwitchToRight moves forward.
             scrollInfo.Calculate(e.ViewInfo.CalendarsClientBounds, width, Orientation.Horizontal, deltaF, e.ViewInfo.SwitchType != SwitchStateType.SwitchToRight);
             if(useVirtualGrid) {
                 DirectXProvider provider = e.ViewInfo.Calendar.GetDirectXProvider();
