@@ -235,7 +235,8 @@ namespace DevExpress.XtraEditors.Drawing
 		{
 			if(DevExpress.Utils.Drawing.Animation.XtraAnimator.Current.DrawFrame(info.Cache, ee.ViewInfo.OwnerControl, buttonId))
 				ButtonPainter.DrawTextOnly(info);
-			ButtonPainter.DrawObject(info);
+			else
+				ButtonPainter.DrawObject(info);
 		}
 	}
 }
