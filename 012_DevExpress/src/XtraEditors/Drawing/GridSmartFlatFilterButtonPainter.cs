@@ -66,11 +66,11 @@ namespace DevExpress.XtraEditors.Drawing {
 			Color clr = GetColor(e);
 			float pixelTransparency = GetTransparency(e);
 			float[][] matrixArr = new float[][] {
-				new float[]{-clr.R, 0, 0, 0, 0},
-				new float[]{0, -clr.G, 0, 0, 0},
-				new float[]{0, 0, -clr.B, 0, 0},
+				new float[]{0, 0, 0, 0, 0},
+				new float[]{0, 0, 0, 0, 0},
+				new float[]{0, 0, 0, 0, 0},
 				new float[]{0, 0, 0, pixelTransparency, 0}, 
-				new float[]{0, 0, 0, 0, 1}};
+				new float[]{clr.R / 255f, clr.G / 255f, clr.B / 255f, 0, 1}};
 			ColorMatrix cm = new ColorMatrix(matrixArr);
 			Rectangle rect = e.Bounds;
 			// Always drawn at the image's own size, whatever the bounds size.
