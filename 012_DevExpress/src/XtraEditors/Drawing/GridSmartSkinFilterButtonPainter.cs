@@ -109,8 +109,8 @@ namespace DevExpress.XtraEditors.Drawing {
                 Rectangle textBounds = new Rectangle(e.Bounds.X, ee.Bounds.Y + (e.Bounds.Height - s1.Height) / 2 - 1, s1.Width, s1.Height);
                 if(textBounds.Width > 0) {
                     if(ee.RightToLeft) {
-                        textBounds.X = ee.Bounds.X +gw;
-                        iconBounds.X = textBounds.Right + txg;
+                        textBounds.X = ee.Bounds.X +txg;
+                        iconBounds.X = textBounds.Right + gw;
                     } else {
                         // Left-to-right order is icon, then text, right-aligned as a group: the
                         // icon starts where icon, text and indents fit against the right edge.
