@@ -47,12 +47,16 @@ namespace DevExpress.XtraEditors.Drawing {
 				// the text has lines on both sides.
 				e.Paint.DrawLine(e.Graphics, pen, le.Line1[0], le.Line1[1]);
 				if(le.LabelPainter.GetLineColor2(e) != Color.Empty) {
+					pen.Color = le.LabelPainter.GetLineColor2(e);
 					e.Paint.DrawLine(e.Graphics, pen, NearPoint(le.LineOrientation, le.Line1[0]), NearPoint(le.LineOrientation, le.Line1[1]));
+					pen.Color = le.LabelPainter.GetLineColor(le);
 				}
 				if(le.LineLocation == LineLocation.Top || le.LineLocation == LineLocation.Center) {
 					e.Paint.DrawLine(e.Graphics, pen, le.Line2[0], le.Line2[1]);
 					if(le.LabelPainter.GetLineColor2(e) != Color.Empty) {
+						pen.Color = le.LabelPainter.GetLineColor2(e);
 						e.Paint.DrawLine(e.Graphics, pen, NearPoint(le.LineOrientation, le.Line2[0]), NearPoint(le.LineOrientation, le.Line2[1]));
+						pen.Color = le.LabelPainter.GetLineColor(le);
 					}
 				}
 			}
