@@ -6,7 +6,7 @@ namespace DevExpress.XtraEditors.Drawing {
         protected override void DrawContent(ControlGraphicsInfoArgs info) {
             base.DrawContent(info);
             DrawRadioGroupItems(info);
-            if(info.ViewInfo.ShouldDrawFocusRectCore()) {
+            if(!info.ViewInfo.ShouldDrawFocusRectCore()) {
                 DrawFocusRect(info);
             }
         }
