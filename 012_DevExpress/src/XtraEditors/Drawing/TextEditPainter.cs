@@ -31,7 +31,7 @@ namespace DevExpress.XtraEditors.Drawing {
 			TextEditViewInfo vi = info.ViewInfo as TextEditViewInfo;
 			// When the owner edit has drawn the area itself, neither the background fill nor the
 			// empty-area fill runs.
-			if(vi.OwnerEdit.ProcessDrawTextBoxArea(info)) return;
+			if(vi.OwnerEdit != null && vi.OwnerEdit.ProcessDrawTextBoxArea(info)) return;
 			if(vi.FillBackground) info.Cache.Paint.FillRectangle(info.Graphics, vi.PaintAppearance.GetBackBrush(info.Cache), vi.BorderRect);
 			DrawEmptyArea(info, vi.MaskBoxRect);
 		}
@@ -181,7 +181,7 @@ namespace DevExpress.XtraEditors.Drawing {
 			FormatRuleAnimationInfo animation = vi.ContextImageContainer == null ? null : vi.ContextImageContainer.AnimationInfo;
 			// When the current container has no image, the previous container's animation is used
 			// so the old image can fade out.
-			if(animation == null && !vi.ContextImageContainer.HasImage && vi.previousContextImage != null) animation = vi.previousContextImage.AnimationInfo;
+			if(animation == null && (vi.ContextImageContainer == null || !vi.ContextImageContainer.HasImage) && vi.previousContextImage != null) animation = vi.previousContextImage.AnimationInfo;
 			Image curImg = GetContextGridImage(skinProvider, vi, vi.ContextImageContainer, bounds);
 			if (curImg == null && animation == null) return;
 			ColorMatrix currentColorMatrix = null;
