@@ -17,8 +17,8 @@ namespace DevExpress.XtraEditors.Drawing {
                 base.DrawContent(info);
                 TokenEdit owner = viewInfo.OwnerEdit;
                 if(owner != null) {
-                    owner.ProcessDrawBackground(info);
-                    owner.ProcessDrawContent(info);
+                    if(owner.ProcessDrawContent(info))
+                        return;
                 }
                 // Null text and tokens are exclusive: when null text is shown, no token is drawn.
                 if(viewInfo.ShouldDrawNullText) {
