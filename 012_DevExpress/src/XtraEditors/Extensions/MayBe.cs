@@ -41,7 +41,8 @@ namespace DevExpress.XtraEditors.Extensions {
 		}
 		[System.Diagnostics.DebuggerStepThrough]
 		internal static void Else<T>(this T @this, Action @else) {
-			@else();
+			if (@this == null)
+				@else();
 		}
 	}
 }
