@@ -358,9 +358,9 @@ public partial class FilterPanel : IFilterCriteriaBindingAware, INotifyPropertyC
                 }
             }
             if(shouldRemove && list.Count == 0) return null;
-            // Only one value is left, and the In is replaced by that value node alone, not by an
-            // In with one item.
-            if(shouldRemove && list.Count == 1) return list[0];
+            // Only one value is left, and the In is replaced by an equality test against that
+            // value, not by an In with one item.
+            if(shouldRemove && list.Count == 1) return new BinaryOperator(leftOperand, list[0], BinaryOperatorType.Equal);
             if(!shouldReduce) return @in;
             return new InOperator(leftOperand, list);
         }
