@@ -519,11 +519,11 @@ namespace DevExpress.XtraEditors
 					return null;
 				}
 				string origin = operands[0].GetOrigin();
-				// Only odd slots are compared with the first operand's origin; any mismatch gives
-				// null.
+				// Only even slots (operands) are compared with the first operand's origin; any
+				// mismatch gives null.
 				for (int i = 0; i < operands.Length; i++)
 				{
-					if (i % 2 == 1 && !string.Equals(operands[i].GetOrigin(), origin))
+					if (i % 2 == 0 && !string.Equals(operands[i].GetOrigin(), origin))
 					{
 						return null;
 					}
