@@ -93,10 +93,11 @@ namespace DevExpress.XtraEditors
             static FilterElementInfoArgs EnsureOperand(FilterElementInfoArgs operand, ref UnaryOperator unary, ref bool invert)
             {
                 UnaryElementInfoArgs unaryOperand = operand as UnaryElementInfoArgs;
-                // A Not wrapped around another unary element is folded into one piece. For
+                // A Not wrapped around an IsNull unary is folded into one piece. For
                 // Not(IsNull(x)) the inner IsNull becomes the operator and its operand is shown
                 // directly, so the result reads "x is not null" rather than "not x is null".
-                if(unaryOperand != null && unary.OperatorType == UnaryOperatorType.Not)
+                if(unaryOperand != null && unary.OperatorType == UnaryOperatorType.Not
+                    && ((UnaryOperator)unary.Operand).OperatorType == UnaryOperatorType.IsNull)
                 {
                     // The cast holds because a UnaryElementInfoArgs operand is only ever built
                     // from a UnaryOperator, so the Not's operand is that UnaryOperator.
