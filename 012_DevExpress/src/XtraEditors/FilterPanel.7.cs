@@ -393,6 +393,7 @@ namespace DevExpress.XtraEditors {
 				/// </summary>
 				public Operator Invert() {
 					isInvertedCore = !isInvertedCore;
+					original = new UnaryOperator(UnaryOperatorType.Not, original);
 					return this;
 				}
 				/// <summary>
@@ -441,7 +442,9 @@ namespace DevExpress.XtraEditors {
 					return original.Accept(visitor);
 				}
 				protected sealed override CriteriaOperator CloneCommon() {
-					return new Operator(property, from, to, original, isRangeFunction);
+					Operator clone = new Operator(property, from, to, original, isRangeFunction);
+					clone.isInvertedCore = isInvertedCore;
+					return clone;
 				}
 				/// <summary>
 				/// A range built from a function also equals that same function, so callers can
@@ -459,6 +462,7 @@ namespace DevExpress.XtraEditors {
 					Operator other;
 					return ((CriteriaOperator)obj).Is(out other)
 						&& Object.Equals(isRangeFunction, other.isRangeFunction)
+						&& isInvertedCore == other.isInvertedCore
 						&& Object.Equals(property, other.property)
 						&& Object.Equals(from, other.from)
 						&& Object.Equals(to, other.to);
