@@ -265,7 +265,7 @@ namespace DevExpress.XtraEditors
 					if (Math.Abs((toTime - fromTime).TotalMinutes) <= 1.0)
 					{
 						//To clear seconds and miliseconds. Usability feature to speed up using filters.
-						return new OperandValue(new TimeOnly(toTime.Hour, fromTime.Minute, 59));
+						return new OperandValue(new TimeOnly(toTime.Hour, toTime.Minute, 59));
 					}
 					return new OperandValue(new TimeOnly(toTime.Hour, toTime.Minute, toTime.Second));
 				}
@@ -312,6 +312,7 @@ namespace DevExpress.XtraEditors
 				public Operator Invert()
 				{
 					isInvertedCore = !isInvertedCore;
+					original = new UnaryOperator(UnaryOperatorType.Not, original);
 					return this;
 				}
 
@@ -383,7 +384,9 @@ namespace DevExpress.XtraEditors
 
 				protected sealed override CriteriaOperator CloneCommon()
 				{
-					return new Operator(property, from, to, original, isRangeFunction);
+					Operator clone = new Operator(property, from, to, original, isRangeFunction);
+					clone.isInvertedCore = isInvertedCore;
+					return clone;
 				}
 				public sealed override bool Equals(object obj)
 				{
@@ -400,6 +403,7 @@ namespace DevExpress.XtraEditors
 					Operator op;
 					return ((CriteriaOperator)obj).Is(out op)
 						&& Equals(isRangeFunction, op.isRangeFunction)
+						&& isInvertedCore == op.isInvertedCore
 						&& Equals(property, op.property)
 						&& Equals(from, op.from)
 						&& Equals(to, op.to);
