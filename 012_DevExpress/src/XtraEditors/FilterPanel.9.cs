@@ -54,13 +54,13 @@ namespace DevExpress.XtraEditors {
                 ICollection<string> EnsureQuarters() {
                     List<string> quarters = new List<string>(4);
                     for(int q = 0; q <= 3; q++) {
-                        // Quarter q is taken to cover the range when its middle month, q*3+2, lies
-                        // within [begin, end]. For begin 1 and end 6 that gives months 2 and 5, so
+                        // Quarter q is taken to cover the range when its number, q+1, lies
+                        // within [begin, end]. For begin 1 and end 2 that gives quarters 1 and 2, so
                         // the first two quarters.
-                        int month = q * 3 + 2;
+                        int quarter = q + 1;
                         // Quarter captions are localizer ids spaced two apart from
                         // FirstQuarterStringId, so quarter index 2 reads id 114.
-                        if(month >= begin && month <= end) quarters.Add(FilterUIElementLocalizer.GetString((FilterUIElementLocalizerStringId)(FirstQuarterStringId + q * 2)));
+                        if(quarter >= begin && quarter <= end) quarters.Add(FilterUIElementLocalizer.GetString((FilterUIElementLocalizerStringId)(FirstQuarterStringId + q * 2)));
                     }
                     return quarters;
                 }
@@ -84,7 +84,7 @@ namespace DevExpress.XtraEditors {
                     // summary, so the summary can stand in for the expression it replaced.
                     if(((CriteriaOperator)obj).Is(out between) && between.TestExpression.Is(out function) && function.OperatorType == FunctionOperatorType.GetQuarter && function.Operands.Count == 1 && between.BeginExpression.Is<OperandValue>(out begin) && between.EndExpression.Is<OperandValue>(out end)) {
                         return Equals(function.Operands[0] as OperandProperty, property) && Equals(GetValue(begin), this.begin) && Equals(GetValue(end), this.end);
-                    } else return ((CriteriaOperator)obj).Is(out that) && (Equals(property, that.property) && Equals(begin, that.begin) && Equals(end, that.end));
+                    } else return ((CriteriaOperator)obj).Is(out that) && (Equals(property, that.property) && Equals(this.begin, that.begin) && Equals(this.end, that.end));
                 }
                 public sealed override int GetHashCode() { return HashCodeHelper.CalculateGeneric(HashSeed, property, begin, end); }
                 static int GetValue(CriteriaOperator valueExpression) {
@@ -93,7 +93,7 @@ namespace DevExpress.XtraEditors {
                 }
                 static int GetValue(object value) {
                     // A missing value, including the grid's NullObject placeholder, becomes -1,
-                    // which no quarter month can match.
+                    // which no quarter can match.
                     if(value == null || CheckNullObject(value) == null) return -1;
                     if(value is int) return (int)value;
                     // A non-int IConvertible, such as a long or decimal, goes through
