@@ -292,7 +292,7 @@ namespace DevExpress.XtraEditors {
 				var painer = new SkinPopupFormBorderPainter(cache);
 				var info = new ObjectInfoArgs(cache, Rectangle.Empty, ObjectState.Normal);
 				var trueClient = painer.CalcBoundsByClientRectangle(info);
-				return hover.ContentMargins.Left - trueClient.Left;
+				return hover.ContentMargins.Left + trueClient.Left;
 			}
 			return 0;
 		}
@@ -332,8 +332,8 @@ namespace DevExpress.XtraEditors {
 			if(args != null) {
 				args.SetDirty();
 				args.Bounds = bounds;
-				// Only an exact Selected state counts; combined flags draw as Normal.
-				var selected = drawArgs.State == DrawItemState.Selected;
+				// Any state that includes the Selected flag draws as Selected.
+				var selected = (drawArgs.State & DrawItemState.Selected) != 0;
 				UpdateStateRecursive(args, selected ? ObjectState.Selected : ObjectState.Normal);
 				DrawCore(args, drawArgs.Cache);
 			}
