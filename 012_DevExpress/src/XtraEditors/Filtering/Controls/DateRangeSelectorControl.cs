@@ -23,7 +23,9 @@ namespace DevExpress.XtraEditors.Filtering.Controls {
 				}
 				using(client) {
 					Client = value != null ? CreateClient(value) : null;
-					InitializeSelection(value);
+					if(value != null) {
+						InitializeSelection(value);
+					}
 				}
 			}
 		}
