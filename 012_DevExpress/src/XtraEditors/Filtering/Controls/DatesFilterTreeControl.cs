@@ -159,9 +159,10 @@ namespace DevExpress.XtraEditors.Filtering.Controls {
             readonly DatesFilterTreeControl treeControl;
             public DateTimeIntervalsDataAdapter(DatesFilterTreeControl treeControl, object[] dates, IDateIntervalsHashTree<DateTime> hashTree) : base() {
                 this.treeControl = treeControl;
-                // The constructor does not subscribe to tree updates; that only happens in
-                // OnDataSourceChanged.
+                // The constructor subscribes to tree updates for the initial list;
+                // OnDataSourceChanged subscribes again when the source changes.
                 SetListSource(CreateList(dates, hashTree));
+                SubscribeVisualUpdates();
             }
             public override void Dispose() {
                 UnsubscribeVisualUpdates();
@@ -210,6 +211,7 @@ namespace DevExpress.XtraEditors.Filtering.Controls {
             public DateOnlyIntervalsDataAdapter(DatesFilterTreeControl treeControl, object[] dates, IDateIntervalsHashTree<DateOnly> hashTree) : base() {
                 this.treeControl = treeControl;
                 SetListSource(CreateList(dates, hashTree));
+                SubscribeVisualUpdates();
             }
             public override void Dispose() {
                 UnsubscribeVisualUpdates();
