@@ -110,17 +110,16 @@ namespace DevExpress.XtraEditors.Filtering.Controls {
         }
         protected sealed override bool HasChecks() {
             // Delayed filters count as checks even when no values are set; this side reads
-            // CheckedGroupValues without a null check.
-            return GroupValues != null && GroupValues.HasValue || CheckedGroupValues.HasDelayedFilters;
+            // CheckedGroupValues only when it is present.
+            return GroupValues != null && GroupValues.HasValue || CheckedGroupValues != null && CheckedGroupValues.HasDelayedFilters;
         }
-        protected sealed override IEnumerable<int> GetChecks() => GroupValues == null ? EmptyIndices : ExpandableGroups.GetVisibleIndices(CheckedGroupValues.GetIndices());
+        protected sealed override IEnumerable<int> GetChecks() => GroupValues == null || CheckedGroupValues == null ? EmptyIndices : ExpandableGroups.GetVisibleIndices(CheckedGroupValues.GetIndices());
         protected sealed override ListDataAdapter CreateDataAdapter() => new GroupValuesDataAdapter(this, GroupValues);
         sealed class GroupValuesDataAdapter : ListDataAdapter {
             readonly FilterGroupValuesControl treeControl;
             public GroupValuesDataAdapter(FilterGroupValuesControl treeControl, IGroupValues values) : base() {
                 this.treeControl = treeControl;
                 SetListSource(CreateList(values));
-                // Unlike the date adapters, this one subscribes as soon as it is built.
                 SubscribeVisualUpdates();
             }
             public override void Dispose() {
