@@ -67,7 +67,7 @@ namespace DevExpress.XtraEditors.Filtering.Controls {
         /// </summary>
         bool AllowNodesCompaction {
             get {
-                if (Nodes.Count <= 1)
+                if (Nodes.Count <= (compactedNodes != null ? 0 : 1))
                     return false;
                 return Tag is MonthInterval ||
                     Tag is HoursInterval ||
