@@ -21,8 +21,10 @@ namespace DevExpress.XtraEditors.Filtering {
 		protected override void Dispose(bool disposing) {
 			// The lazily created container belongs to this editor and is disposed with it. It may
 			// never have been created.
-			if(uiFiltersContainerCore != null)
+			if(disposing && uiFiltersContainerCore != null) {
 				uiFiltersContainerCore.Dispose();
+				uiFiltersContainerCore = null;
+			}
 			base.Dispose(disposing);
 		}
 		protected sealed override void CreateRepositoryItem() {
