@@ -742,7 +742,7 @@ namespace DevExpress.XtraEditors.Filtering {
 			}
 			else {
 				if(IsInvisibleDateEditActive(valueFromDate, valueFromDates, valueType)) valueFromDate.EditValueChanged += (s, e) => valueFromDates.EditValue = valueFromDate.EditValue;
-				if(IsInvisibleDateEditActive(valueFromDate, valueFromDates, valueType)) valueToDate.EditValueChanged += (s, e) => valueToDates.EditValue = valueToDate.EditValue;
+				if(IsInvisibleDateEditActive(valueToDate, valueToDates, valueType)) valueToDate.EditValueChanged += (s, e) => valueToDates.EditValue = valueToDate.EditValue;
 			}
 		}
 		/// <summary>
