@@ -8,7 +8,7 @@ namespace DevExpress.XtraEditors.Filtering {
 		DefaultCustomUIFilterTemplateProvider() { }
 		/// <summary>
 		/// Maps each condition to a new input template. Date variants are picked only for Equal,
-		/// NotEqual and NotBetween. Unlisted conditions return null.
+		/// NotEqual, Between and NotBetween. Unlisted conditions return null.
 		/// </summary>
 		Control ICustomUIFilterTemplateProvider.GetTemplate(CustomUIFiltersType filtersType, CustomUIFilterType activeFilterType) {
 			switch(activeFilterType) {
@@ -17,6 +17,7 @@ namespace DevExpress.XtraEditors.Filtering {
 					if(filtersType == CustomUIFiltersType.Date) return new Date();
 					return new Common();
 				case CustomUIFilterType.Between:
+					if(filtersType == CustomUIFiltersType.Date) return new DateBetween();
 					return new Between();
 				case CustomUIFilterType.DateBeforeEqual:
 					return new Between();
