@@ -75,13 +75,13 @@ namespace DevExpress.XtraEditors.Filtering {
             }
         }
         /// <summary>
-        /// This only ever switches to the custom-filters page. That happens when no filter applies
-        /// or the applied filter is not a values filter. Otherwise the current selection is kept,
+        /// This only ever switches to the custom-filters page. That happens only when a filter
+        /// applies and it is not a values filter. Otherwise the current selection is kept,
         /// which is the values page when the pane is first created.
         /// </summary>
         void SetSelectedTabPage() {
             bool valuesFilter;
-            if(!ApplyColumnFilter(out valuesFilter) || !valuesFilter)
+            if(ApplyColumnFilter(out valuesFilter) && !valuesFilter)
                 filtersTabPane.SelectedTabPage = pageFilters;
         }
         void CreateExcelFilterEditors(SpecificExcelFilteringUIViewModelProvider.IFilterColumnInfo filterColumn) {
