@@ -30,8 +30,8 @@ namespace DevExpress.XtraEditors.Filtering {
 			get {
 				if(!IsImmediateUpdate)
 					return base.CloseButtonRect;
-				// In immediate mode, Close sits where OK would be.
-				return OkButtonRect;
+				// In immediate mode, Close uses the rectangle computed in CalcContentRect.
+				return fCloseButtonRect;
 			}
 		}
 		public Rectangle ClearButtonRect {
@@ -112,7 +112,7 @@ namespace DevExpress.XtraEditors.Filtering {
 				// Close is centred vertically in the size bar. The +1 rounds odd differences down,
 				// so the button sits one pixel lower.
 				fCloseButtonRect.Y = SizeBarRect.Y + (SizeBarRect.Height - ButtonSize.Height + 1) / 2;				
-				fCloseButtonRect.X = IsRightToLeft ? GetX() : GetX() - ButtonSize.Width + GetButtonXIndent();
+				fCloseButtonRect.X = IsRightToLeft ? GetX() : GetX() - ButtonSize.Width - GetButtonXIndent();
 			}
 			// The grip correction must run before clearRect copies Close's Y. Clear is anchored to
 			// the opposite edge from the other buttons.
