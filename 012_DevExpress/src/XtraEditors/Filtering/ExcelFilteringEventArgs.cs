@@ -498,9 +498,9 @@ namespace DevExpress.XtraEditors.Filtering {
 			// exists, they come from the per-item ImageIndex.
 			if (!HasDataItems && TryGetImageIndex(value, out imageIndex))
 				return GetDataImage(palette, imageIndex);
-			// The lookup is not checked for null here, and null values are looked up as-is rather
-			// than as the null placeholder.
-			if (HasDataItems && lookup.TryGetValue(value, out dataItem) && dataItem.ImageIndex != -1)
+			// The indexer looks null values up under the null placeholder and rebuilds stale
+			// display-text keys first.
+			if (HasDataItems && (dataItem = ((IExcelFilterDataItemLookup)this)[value]) != null && dataItem.ImageIndex != -1)
 				return GetDataImage(palette, dataItem.ImageIndex);
 			// Integer-like values and enums fall back to using their numeric value as the image
 			// index.
@@ -516,7 +516,7 @@ namespace DevExpress.XtraEditors.Filtering {
 			int imageIndex;
 			if (!HasDataItems && TryGetImageIndex(value, out imageIndex))
 				return imageIndex;
-			if (HasDataItems && lookup.TryGetValue(value, out dataItem) && dataItem.ImageIndex != -1)
+			if (HasDataItems && (dataItem = ((IExcelFilterDataItemLookup)this)[value]) != null && dataItem.ImageIndex != -1)
 				return dataItem.ImageIndex;
 			if (IsEnumValue(value))
 				return GetEnumValueImageIndex(value);
