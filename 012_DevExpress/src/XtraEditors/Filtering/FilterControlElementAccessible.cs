@@ -9,9 +9,9 @@ namespace DevExpress.XtraEditors.Filtering {
         ElementPath elementPath;
         public FilterControlElementAccessible(Node node, NodeEditableElement elem) : base(node) {
             this.Element = elem;
-            // A path is recorded only for a positive index, so an element at index 0 can never be
-            // found again once it goes stale.
-            if(Element != null && Element.Index > 0)
+            // A path is recorded for any non-negative index, so the element can be found again
+            // once it goes stale.
+            if(Element != null && Element.Index >= 0)
                 elementPath = ElementPath.BuildElementPath(node, Element.Index);
         }
         public NodeEditableElement Element { get; set; }
@@ -66,8 +66,11 @@ namespace DevExpress.XtraEditors.Filtering {
             FilterControl.SetActiveLabelInfo(tempLocationX, tempLocationY);
             FilterControlLabelInfo flivi = FilterControl.Model[Element.Node];
             if(flivi != null) {
-                // A -1 index from GetRealIndex reaches this indexer unchecked.
-                FilterControl.HotTrackLabelInfoViewInfo.ActiveItem = flivi.ViewInfo[GetRealIndex(flivi, Element)];
+                int realIndex = GetRealIndex(flivi, Element);
+                // An element that cannot be mapped to a view item is not clicked.
+                if(realIndex < 0)
+                    return;
+                FilterControl.HotTrackLabelInfoViewInfo.ActiveItem = flivi.ViewInfo[realIndex];
                 FilterControl.SetMouseDown(new MouseEventArgs(MouseButtons.Left, 1, tempLocationX, tempLocationY, 0));
                 FilterControl.OnElementClick(Element);
             }
