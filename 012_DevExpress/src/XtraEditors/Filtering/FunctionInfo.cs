@@ -20,7 +20,7 @@ namespace DevExpress.XtraEditors.Filtering {
         /// </summary>
         /// <param name="caption">A string value that specifies the function caption (usually used for display purposes).</param>
         /// <param name="name">A string value that specifies the function name (written into a source string).</param>
-        internal FunctionInfo(StringId caption, FunctionOperatorType name) : this(caption.ToString(), name.ToString()) { }
+        internal FunctionInfo(StringId caption, FunctionOperatorType name) : this(Localizer.Active.GetLocalizedString(caption), name.ToString()) { }
         /// <summary>
         /// Both arguments must be non-null; Guard throws otherwise, so Caption and Name are
         /// non-null after construction.
