@@ -28,9 +28,14 @@ namespace DevExpress.XtraEditors.Filtering.Internal {
 		}
 		static void Execute(object state) {
 			var tupleState = (Tuple<Action, TaskCompletionSource<bool>>)state;
-			tupleState.Item1?.Invoke();
-			// Completion is signalled only after the action returns; if it throws, SetResult is
-			// skipped and the task stays pending.
+			try {
+				tupleState.Item1?.Invoke();
+			} catch(Exception e) {
+				tupleState.Item2.SetException(e);
+				return;
+			}
+			// Completion is signalled only after the action returns; if it throws, the task is
+			// faulted with that exception.
 			tupleState.Item2.SetResult(true);
 		}
 		TaskScheduler ICustomUIFilterDialogDispatcherService.TaskScheduler { get { return contextTaskScheduler; } }
