@@ -63,7 +63,7 @@ namespace DevExpress.XtraEditors.Filtering {
         /// creates the editor when a handler asks for it.
         /// </summary>
         internal ShowValueEditorEventArgs(Func<DevExpress.XtraEditors.BaseEdit> getActiveEditor, ClauseNode node, Data.Filtering.OperandValue value, int elementIndex) :
-            this(null, node, value, elementIndex) {
+            this((DevExpress.XtraEditors.BaseEdit)null, node, value, elementIndex) {
             this.editor = new Lazy<BaseEdit>(getActiveEditor);
         }
         public ClauseNode CurrentNode { get { return node; } }
