@@ -146,6 +146,7 @@ namespace DevExpress.XtraEditors.Filtering.Templates.DateTimeRange {
 			Part_SearchControl.Properties.ShowSearchByButton = true;
 			Part_SearchControl.Size = new Size(220, 20);
 			Part_SearchControl.TabIndex = 1;
+			Part_SearchControl.VisibleChanged += Part_SearchControl_VisibleChanged;
 
 			Part_Values.AccessibleName = "Values";
 			Part_Values.CheckOnClick = true;
