@@ -70,7 +70,7 @@ namespace DevExpress.XtraEditors.Filtering.Templates.Lookup {
 			tableLayoutPanel.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 35F));
 			tableLayoutPanel.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 65F));
 			tableLayoutPanel.Controls.Add(Part_Values, 0, 0);
-			tableLayoutPanel.Controls.Add(Part_FewerButton, 0, 1);
+			tableLayoutPanel.Controls.Add(Part_FewerButton, 1, 1);
 			tableLayoutPanel.Controls.Add(Part_MoreButton, 0, 1);
 			tableLayoutPanel.Location = new Point(0, 19);
 			tableLayoutPanel.Margin = new System.Windows.Forms.Padding(0);
