@@ -65,13 +65,13 @@ namespace DevExpress.XtraEditors.Filtering.Templates.Lookup {
             this.tableLayoutPanel.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 77.5F));
             this.tableLayoutPanel.Controls.Add(this.Part_ValuesLabel, 0, 0);
             this.tableLayoutPanel.Controls.Add(this.Part_Values, 1, 0);
-            this.tableLayoutPanel.Controls.Add(this.Part_FewerButton, 0, 1);
+            this.tableLayoutPanel.Controls.Add(this.Part_FewerButton, 0, 2);
             this.tableLayoutPanel.Controls.Add(this.Part_MoreButton, 0, 1);
             this.tableLayoutPanel.Dock = DockStyle.Fill;
             this.tableLayoutPanel.Location = new System.Drawing.Point(0, 0);
             this.tableLayoutPanel.Margin = new System.Windows.Forms.Padding(0);
             this.tableLayoutPanel.Name = "tableLayoutPanel";
-            this.tableLayoutPanel.RowCount = 2;
+            this.tableLayoutPanel.RowCount = 3;
             this.tableLayoutPanel.RowStyles.Add(new RowStyle());
             this.tableLayoutPanel.RowStyles.Add(new RowStyle());
             this.tableLayoutPanel.RowStyles.Add(new RowStyle(SizeType.Absolute, 20F));
