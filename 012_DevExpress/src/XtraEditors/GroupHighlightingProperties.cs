@@ -574,10 +574,10 @@ namespace DevExpress.XtraEditors {
             if(TileGroup == null || TileControl.DebuggingState) return;
             OnAddTileItemClick(TileItemSize.Medium);
             // The new item is assumed to be the last one in the group; if the template dialog is
-            // cancelled it is taken out of the group's collection, but not out of the container.
+            // cancelled it is taken out of the group's collection and out of the container.
             TileItem item = TileGroup.Items[TileGroup.Items.Count - 1];
             if(OnEditTileTemplateClickCore(item) != System.Windows.Forms.DialogResult.OK) {
-                TileGroup.Items.Remove(item);
+                RemoveItem(item);
             }
         }
         /// <summary>
