@@ -241,7 +241,7 @@ namespace DevExpress.XtraEditors.Helpers {
             return Math.Max(0, Math.Min(value, Math.Max(0, ContentLength - DisplayLength)));
         }
         public void OnMouseWheel(int delta) {
-            if(!Enabled || IsDisposing)
+            if(IsDisposing || !Enabled)
                 return;
             // The sign turns wheel delta into scroll distance. A positive wheel delta scrolls back
             // unless the layout is inverted, and for a horizontal bar right-to-left flips it once
