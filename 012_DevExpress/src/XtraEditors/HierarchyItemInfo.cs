@@ -35,7 +35,7 @@ namespace DevExpress.XtraEditors {
             // Every row reserves the button width, leaf rows included, so sibling texts start in
             // the same column.
             rect.Width -= viewInfo.ItemButtonSize.Width;
-            if(!viewInfo.RightToLeft) rect.X += viewInfo.ItemButtonSize.Width + indent;
+            if(!viewInfo.RightToLeft) { rect.X += viewInfo.ItemButtonSize.Width + indent; rect.Width -= indent; }
             else rect.Width -= indent;
             return rect;
         }
