@@ -991,7 +991,7 @@ namespace DevExpress.XtraEditors {
             // exists.
             if(!ViewInfo.IsReady) LayoutChanged();
             if(ViewInfo.Element == null) return Size.Empty;
-            return ViewInfo.Element.Size + new Size(Padding.Horizontal, Padding.Vertical);
+            return ViewInfo.Element.Size + ScaleDPI.ScalePadding(Padding).Size;
         }
         #region IHtmlContentControl
         string ISupportDxHtmlContent.Template {
@@ -1315,7 +1315,7 @@ namespace DevExpress.XtraEditors {
         /// <summary>
         /// Returns true when no editor is open or the editor was closed. Returns false when
         /// validation rejects the value, and then the editor stays open. The editor's events are
-        /// unsubscribed before validation, so they stay unsubscribed even when validation fails.
+        /// unsubscribed before validation and subscribed again when validation fails.
         /// </summary>
         bool CloseEditorCore(bool postValue = true) {
             if(EditorHelper.ActiveEditor == null) return true;
@@ -1331,6 +1331,7 @@ namespace DevExpress.XtraEditors {
                 RaiseHiddenEditor();
                 return true;
             }
+            SubscribeActiveEditorEvents(EditorHelper.ActiveEditor);
             return false;
         }
 
@@ -1580,6 +1581,7 @@ namespace DevExpress.XtraEditors {
                 DxHtmlBaseAccessible htmlAcc = accessible as DxHtmlBaseAccessible;
                 return htmlAcc?.Element == element;
             });
+            if(acc == null) return;
             NotifyAccessibilityClients(events, -1, acc.ObjectId);
         }
         /// <summary>
