@@ -51,6 +51,7 @@ namespace DevExpress.XtraEditors {
             if(IsDisposing)
                 return;
             IsDisposing = true;
+            StopTimer();
             VScrollBar.ValueChanged -= OnVScrollBarValueChanged;
             HScrollBar.ValueChanged -= OnHScrollBarValueChanged;
             // Detached from the owner control before disposal so the control does not keep a
