@@ -42,9 +42,9 @@ namespace DevExpress.XtraEditors {
 
         protected override void OnShown(EventArgs e) {
             base.OnShown(e);
-            // If the content is already hosted it is not added twice, but the form's size limits
-            // and size are applied again.
-            AddContent(Message.Content);
+            // If the content is already hosted it is not added again.
+            if(!ContainerControlContainsContent(Message.Content))
+                AddContent(Message.Content);
         }
         protected override void OnClosed(EventArgs e) {
             base.OnClosed(e);
