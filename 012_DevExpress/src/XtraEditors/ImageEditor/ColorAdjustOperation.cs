@@ -22,7 +22,7 @@ namespace DevExpress.XtraEditors.ImageEditor {
 		public override bool IsEmpty => Brightness == 0 && Contrast == 0 && Saturation == 0;
 		public override Image Apply(Image input) {
 			ColorMatrix cm = GetColorMatrix();
-			Image output = new Bitmap(input.Width, input.Height, input.PixelFormat);
+			Image output = new Bitmap(input.Width, input.Height, (input.PixelFormat & PixelFormat.Indexed) != 0 ? PixelFormat.Format32bppArgb : input.PixelFormat);
 			using(Graphics gr = Graphics.FromImage(output)) {
 				using(ImageAttributes ia = new ImageAttributes()) {
 					ia.SetColorMatrix(cm);
