@@ -97,6 +97,7 @@ namespace DevExpress.XtraEditors.ImageEditor {
         /// </summary>
         public void SetHandler(BaseUIOperationHandler input) {
             if (handler != null) handler.Changed -= Handler_Changed;
+            comboBoxEdit1.SelectedValueChanged -= ComboBoxEdit1_SelectedValueChanged;
 
             this.handler = input as CropOperationHandler;
             if (handler != null) {
@@ -104,6 +105,7 @@ namespace DevExpress.XtraEditors.ImageEditor {
 
                 List<AspectRatioMenuItem> menuItems = new List<AspectRatioMenuItem>();
                 var defaultAspectMenuItem = PopulateCropAspectMenuItems(menuItems, cropOptions);
+                comboBoxEdit1.Properties.Items.Clear();
                 comboBoxEdit1.Properties.Items.AddRange(menuItems);
                 // The selection is set before SelectedValueChanged is subscribed, so the default
                 // ratio is not pushed to the handler twice; it is pushed explicitly below.
