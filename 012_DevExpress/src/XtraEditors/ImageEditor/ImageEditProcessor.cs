@@ -95,8 +95,9 @@ namespace DevExpress.XtraEditors.ImageEditor {
         public int MaxUndoCount { get; set; }
 
         public void Dispose() {
-            // Redo-stack cache entries are not released here.
+            // Cache entries of both undo and redo operations are released here.
             this.ClearImageCache(Operations);
+            this.ClearImageCache(this.RedoStack.ToList());
             this.DisplayImage = null;
             this.InitialImage = null;
             this.ResultImage = null;
