@@ -92,6 +92,11 @@ namespace DevExpress.XtraEditors.ImageEditor {
                     form.Dispose();
                 }
             }
+            else {
+                form.CustomizeCropOptions -= EditorForm_CustomizeCropOptions;
+                form.CustomizeCommands -= EditorForm_CustomizeCommands;
+                form.Dispose();
+            }
             // Anything but OK leaves Image null, disposing whatever copy was prepared.
             if(resultStatus != DialogResult.OK) {
                 Image?.Dispose();
