@@ -36,7 +36,7 @@ namespace DevExpress.XtraEditors.ImageEditor {
 				gr.TranslateTransform(iw + swidth, ih + sheight);
 				gr.RotateTransform(angle);
 				gr.TranslateTransform(-iw - swidth, -ih - sheight);
-				gr.DrawImage(input, new PointF(swidth, sheight));
+				gr.DrawImage(input, new Rectangle(swidth, sheight, input.Width, input.Height));
 			}
 			return bmp;
 		}
