@@ -105,9 +105,9 @@ namespace DevExpress.XtraEditors.Internal {
         protected override Size GetSize(HtmlMessageBoxFormGraphicsCache htmlCache, DxHtmlElementInfoBase elementInfo) {
             Size cbSize = GetCheckBoxSize(htmlCache);
             Size textSize = GetCheckBoxTextSize(htmlCache);
-            // The widths add because the glyph and caption sit side by side, but the heights also
-            // add, which gives vertical room beyond the taller of the two.
-            return new Size(cbSize.Width + textSize.Width, cbSize.Height + textSize.Height);
+            // The widths add because the glyph and caption sit side by side, and the height is
+            // that of the taller of the two.
+            return new Size(cbSize.Width + textSize.Width, System.Math.Max(cbSize.Height, textSize.Height));
         }
         protected virtual Size GetCheckBoxSize(HtmlMessageBoxFormGraphicsCache htmlCache) {
             return GetPainter(htmlCache).CalcObjectMinBounds(CreateObjectInfoArgs(htmlCache)).Size;
