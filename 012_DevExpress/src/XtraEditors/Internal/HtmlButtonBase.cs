@@ -838,13 +838,12 @@ namespace DevExpress.XtraEditors.Internal {
 				if(ct!=null) {
 					// Climbs from the nearest container to outer ones until one has an active
 					// control to validate; stops at the top-level parent. When the parent has no
-					// container control, ct stays unchanged and the loop repeats on the same
-					// container, so it ends only once the active control is set.
+					// container control, the climb stops at the current container.
 					while(ct.ActiveControl == null) {
 						Control parent = ct.Parent;
 						if(parent == null) break;
 						ContainerControl cParent = parent.GetContainerControl() as ContainerControl;
-						if(cParent!=null) ct = cParent;
+						if(cParent!=null) ct = cParent; else break;
 					}
 					// Click proceeds if validation passes, or if the container lets focus leave an
 					// invalid control anyway (AutoValidate.EnableAllowFocusChange).
