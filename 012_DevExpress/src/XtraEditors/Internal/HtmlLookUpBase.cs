@@ -725,7 +725,7 @@ namespace DevExpress.XtraEditors.Internal {
                     }
                 }
                 public override bool GetRightToLeft() {
-                    return properties.OwnerEdit.IsRightToLeft();
+                    return properties.OwnerEdit != null && properties.OwnerEdit.IsRightToLeft();
                 }
 
             }
@@ -950,7 +950,7 @@ namespace DevExpress.XtraEditors.Internal {
             public override void OnMouseMove(MouseEventArgs e) {
                 var args = DXMouseEventArgs.GetMouseArgs(e);
                 HtmlLookUpViewInfo.OnMouseMove(args);
-                base.OnMouseMove(e);
+                base.OnMouseMove(args);
             }
             public override void OnMouseUp(MouseEventArgs e) {
                 var args = DXMouseEventArgs.GetMouseArgs(e);
