@@ -123,7 +123,7 @@ namespace DevExpress.XtraEditors.Internal {
 		public System.Windows.Forms.Timer CreateAutoCloseTimer(ISupportAutoClose client) {
 			if(client.Delay <= 0) return null;
 			// Rounds the delay to whole seconds: 2500 ms gives 3 ticks shown at start.
-			int ticks = (int)Math.Round((double)(client.Delay / 1000F));
+			int ticks = Math.Max(1, (int)Math.Round((double)(client.Delay / 1000F), MidpointRounding.AwayFromZero));
 			client.TimerTextUpdate(ticks);
 			System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer();
 			// Ticks every second, or once for delays shorter than a second; each tick counts down
@@ -173,7 +173,7 @@ namespace DevExpress.XtraEditors.Internal {
 			// window holds it.
 			if(id != 0) {
 				Process process = Process.GetProcessById(id);
-				if(!object.Equals(process, Process.GetCurrentProcess()))
+				if(process.Id != Process.GetCurrentProcess().Id)
 					return;
 			}
 			try {
