@@ -114,7 +114,7 @@ namespace DevExpress.XtraEditors.Internal {
 				itemInfo.Bounds.Width - padding.Horizontal, itemInfo.Bounds.Height - padding.Vertical);
 			// A selected item shows its action buttons at the right, so the text area is narrowed
 			// by their total width.
-			if(e.State == DrawItemState.Selected)
+			if((e.State & DrawItemState.Selected) != 0)
 				textBounds.Width = textBounds.Width - GetActionMinSize(e, itemInfo).Width;
 			FilterPanel.DrawItem(e, filter.GetCriteria(filterItem), textBounds);
 		}
