@@ -87,7 +87,7 @@ namespace DevExpress.XtraEditors {
 			}
 		}
 		protected virtual KeyPressHelper GetInnerEditKeyPressHelper(int maxLength) {
-			return WorkingStrategy.GetInnerEditKeyPressHelper(-1);
+			return WorkingStrategy.GetInnerEditKeyPressHelper(maxLength);
 		}
 		protected virtual KeyPressHelper GetAutoSearchKeyPressHelper(bool isAutoSuggest) {
 			if(IsMaskBoxAvailable && !IsShowNullValuePrompt()) {
