@@ -229,7 +229,7 @@ namespace DevExpress.XtraEditors.Mask.Design
             // mvvmContext
             // 
             this.mvvmContext.ContainerControl = this;
-            this.mvvmContext.ViewModelType = typeof(StandardMaskSpecifiersEditorViewModel);
+            this.mvvmContext.ViewModelType = typeof(CustomMaskSpecifiersEditorViewModel);
             // 
             // CustomMaskSpecifiersEditor
             // 
