@@ -248,14 +248,18 @@ namespace DevExpress.XtraEditors.Mask.Design
                     base.ProcessMouseUp(sender, e);
 
                     var viewInfo = Owner.ViewInfo as PlaceholdersListBoxViewInfo;
+                    var wasPressed = activeTokenPressed;
+                    if(e.Button == MouseButtons.Left && activeTokenPressed)
+                    {
+                        activeTokenPressed = false;
+                        viewInfo.ActiveTokenState = ObjectState.Normal;
+                    }
                     if(base.HitInfo.HitType == LookUpPopupHitType.Row && e.Button == MouseButtons.Left)
                     {
                         if(viewInfo.ActiveTokenBounds.Contains(e.Location))
                         {
-                            if(activeTokenPressed)
+                            if(wasPressed)
                             {
-                                activeTokenPressed = false;
-                                viewInfo.ActiveTokenState = ObjectState.Normal;
                                 ((PlaceholdersListBox)Owner).RaisePlaceholderClick(GetClickArgs(e, viewInfo));
                             }
                         }
