@@ -595,7 +595,7 @@ namespace DevExpress.XtraEditors.Mask.Design
                                 if(endQuote + 1 == text.Length)
                                     yield break;
 
-                                offset = endQuote + 1;
+                                offset += endQuote + 1;
                                 text = text.Substring(endQuote + 1);
                             }
                         }
