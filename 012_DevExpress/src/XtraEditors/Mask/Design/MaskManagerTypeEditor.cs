@@ -104,10 +104,11 @@ namespace DevExpress.XtraEditors.Mask.Design {
 						displayInfoList.Add(new DisplayInfo(pair.Key, pair.Value));
 					}
 				} else {
-					// A type compatible with several default types is added once for each match.
+					// A type compatible with several default types is added only once.
 					foreach(Type defaultInfoType in defaultMaskManagerTypes) {
 						if(MaskManager.IsCompatible(infoType, defaultInfoType) && allowMaskManagerType(infoType)) {
 							displayInfoList.Add(new DisplayInfo(pair.Key, pair.Value));
+							break;
 						}
 					}
 				}
