@@ -408,7 +408,7 @@ namespace DevExpress.XtraEditors.Mask.Design {
         internal static void DeleteFromDesignInfo(DesignInfo designInfo, DesignInfo.MaskManagerInfo.Specifier specifier, Type maskManagerType) {
             // The specifier is removed from the predefined list, the owning design info and every
             // loaded user file so that AllSpecifiers cannot bring it back.
-            var predefinedMaskManagerInfo = predefinedDesignInfos.Items.First(x => x.Type == maskManagerType.Name);
+            var predefinedMaskManagerInfo = predefinedDesignInfos.Items.FirstOrDefault(x => x.Type == maskManagerType.Name);
             if(predefinedMaskManagerInfo != null)
                 if(predefinedMaskManagerInfo.Specifiers.Any(x => x.Equals(specifier)))
                     predefinedMaskManagerInfo.Specifiers = Remove(predefinedMaskManagerInfo.Specifiers, specifier);
@@ -419,7 +419,7 @@ namespace DevExpress.XtraEditors.Mask.Design {
                 designInfo.Items = Remove(designInfo.Items, maskManagerInfo);
             for(int i = 0; i < userDesignInfos.Count; i++) {
                 var item = userDesignInfos[i]?.Items.FirstOrDefault(x => x.Type == maskManagerType.Name);
-                if(item != null)
+                if(item != null && item.Specifiers.Any(x => x.Equals(specifier)))
                     item.Specifiers = Remove(item.Specifiers, specifier);
             }
             // Must run after all removals so registration sees the final lists.
