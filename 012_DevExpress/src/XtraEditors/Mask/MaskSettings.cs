@@ -71,7 +71,8 @@ namespace DevExpress.XtraEditors.Mask
             : base(() => repository.AnnotationAttributes)
         {
             this.maskProperties = maskProperties;
-            this.maskProperties.BeforeChange += MaskProperties_BeforeChange;
+            if (this.maskProperties != null)
+                this.maskProperties.BeforeChange += MaskProperties_BeforeChange;
             this.repository = repository;
         }
 
@@ -313,10 +314,10 @@ namespace DevExpress.XtraEditors.Mask
             get
             {
                 var maskManagerType = GetMaskManagerType(base.AnnotationAttributes);
-                // True when the resolved manager is TimeSpanMaskManager or one of its base types.
+                // True when the resolved manager is TimeSpanMaskManager or a type derived from it.
                 // In that case the cultureInfo parameter is given as TimeSpanCultureInfoBase
                 // instead of CultureInfo.
-                return maskManagerType != null && maskManagerType.IsAssignableFrom(typeof(TimeSpanMaskManager));
+                return maskManagerType != null && typeof(TimeSpanMaskManager).IsAssignableFrom(maskManagerType);
             }
         }
 
