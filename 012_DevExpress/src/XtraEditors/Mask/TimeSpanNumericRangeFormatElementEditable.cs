@@ -119,9 +119,9 @@ namespace DevExpress.XtraEditors.Mask {
 				else {
 					if(!IsSeniorFormat)
 						return MaxValueCoreAsJunior;
-					// Ceiling(x - 1) yields the last whole unit below the maximum: 3.5 days gives
-					// 3, and exactly 3 days gives 2.
-					return (int)(Math.Ceiling(MaxValueCoreAsSenior - 1.0));
+					// Floor yields the last whole unit not above the maximum: 3.5 days gives
+					// 3, and exactly 3 days gives 3.
+					return (int)(Math.Floor(MaxValueCoreAsSenior));
 				}
 			}
 		}
