@@ -29,7 +29,7 @@ namespace DevExpress.XtraEditors.Mask {
 			}
 			// The senior part shows its total, so "{h}:{mm}" for 1 day 2 hours gives "26:00";
 			// junior parts show only their component.
-			var seniorFormat = GetSeniorFormat(format);
+			var seniorFormat = GetSeniorFormat(string.Concat(format.Split(new char[] { '{', '}' }).Where((x, i) => i % 2 == 1)));
 			result = result.Replace(dId, FormatValue(format, SeniorFormat.Days, seniorFormat == SeniorFormat.Days ? Math.Floor(val.TotalDays) : val.Days));
 			result = result.Replace(hId, FormatValue(format, SeniorFormat.Hours, seniorFormat == SeniorFormat.Hours ? Math.Floor(val.TotalHours) : val.Hours));
 			result = result.Replace(mId, FormatValue(format, SeniorFormat.Minutes, seniorFormat == SeniorFormat.Minutes ? Math.Floor(val.TotalMinutes) : val.Minutes));
@@ -45,7 +45,7 @@ namespace DevExpress.XtraEditors.Mask {
 			if(current == SeniorFormat.Days)
 				return CalcFormatCore(sb, CalcDigitCount(format, 'd'));
 			if(current == SeniorFormat.Hours)
-				return CalcFormatCore(sb, CalcDigitCount(format, 'h'));
+				return CalcFormatCore(sb, CalcDigitCount(format.Replace('H', 'h'), 'h'));
 			if(current == SeniorFormat.Minutes)
 				return CalcFormatCore(sb, CalcDigitCount(format, 'm'));
 			if(current == SeniorFormat.Seconds)
