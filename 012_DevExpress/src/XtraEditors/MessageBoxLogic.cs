@@ -231,7 +231,7 @@ namespace DevExpress.XtraEditors {
                 // Enum names are lowercased to match the element ids, so "OK" becomes
                 // "dialogresult-ok". DialogResult.None is probed too, as "dialogresult-none", and
                 // maps back to None.
-                var buttonKey = (DialogResultPrefix + name).ToLower();
+                var buttonKey = (DialogResultPrefix + name).ToLowerInvariant();
                 DxHtmlElement domElement = Root.FindElementById(buttonKey);
                 if(domElement != null) buttonsDomElements.Add(domElement);
             }
