@@ -236,7 +236,7 @@ internal class MultiColumnListBoxRowInfo : IAccessibleGridRow {
 				// The image is centred vertically. A 20-pixel row with a 16-pixel image starts 2
 				// pixels below the top.
 				ImageBounds = new Rectangle(bounds.Left + imageTextDelta, bounds.Top + ((bounds.Height - Image.Height) / 2), Image.Width, Image.Height);
-				ValueBounds = new Rectangle(ImageBounds.Width + textTextDelta, bounds.Top, bounds.Width - ImageBounds.Width - textTextDelta, bounds.Height - border);
+				ValueBounds = new Rectangle(ImageBounds.Right + textTextDelta, bounds.Top, bounds.Right - ImageBounds.Right - textTextDelta, bounds.Height - border);
 				ImageAttributes = ImageColorizer.GetColoredAttributes(viewInfo.AppearanceGrid.GetForeColor());
 			}
 			else ValueBounds = new Rectangle(bounds.Left + imageTextDelta, bounds.Top, bounds.Width - imageTextDelta * 2, bounds.Height - border);
