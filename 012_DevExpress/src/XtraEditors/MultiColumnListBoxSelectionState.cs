@@ -312,7 +312,7 @@ namespace DevExpress.XtraEditors {
 
             // Scroll only when the target leaves the visible page. TopIndex is clamped to [0,
             // RowCount-1].
-            if(currentIndexOfPage + totalOffset > pageSize || currentIndexOfPage + totalOffset < 0) {
+            if(currentIndexOfPage + totalOffset >= pageSize || currentIndexOfPage + totalOffset < 0) {
                 ViewInfo.TopIndex = Math.Max(0, Math.Min(ViewInfo.Filter.RowCount - 1, ViewInfo.TopIndex + totalOffset));
             }
 
@@ -389,7 +389,7 @@ namespace DevExpress.XtraEditors {
             // Ctrl+click always uses the computed set, even when it is empty because the only
             // selected row was toggled off. Otherwise an empty result falls back to the pressed
             // row alone.
-            SelectedItemIndexes = ControlPressed ||
+            SelectedItemIndexes = (MultiSelectionProcessing && ControlPressed) ||
                 selectedIndexes.Length != 0 ? selectedIndexes : new[] { PressInfo.Index };
             FocusedItemIndex = PressInfo.Index;
         }
