@@ -121,7 +121,7 @@ namespace DevExpress.XtraEditors {
             try {
                 showPopupPanel = source.ShowPopupPanel;
                 showMode = source.ShowMode;
-                location = TokenEditPopupPanelLocation.Default;
+                location = source.Location;
             }
             finally {
                 EndUpdate();
