@@ -265,7 +265,7 @@ namespace DevExpress.XtraEditors {
             Rectangle rect = ViewInfo.ClientRect;
             // Search box on top, separator under it, list filling the rest; each bound depends on
             // the one above, so this order is required.
-            SearchControl.SetBounds(rect.X, rect.Y, rect.Width, SeparatorControlHeight);
+            SearchControl.SetBounds(rect.X, rect.Y, rect.Width, SearchControl.Height);
             SeparatorControl.SetBounds(rect.X, SearchControl.Bounds.Bottom, rect.Width, SeparatorControlHeight);
             ListBox.SetBounds(rect.X, SeparatorControl.Bounds.Bottom, rect.Width, rect.Bottom - SeparatorControl.Bounds.Bottom);
         }
