@@ -44,6 +44,7 @@ namespace DevExpress.XtraEditors {
         }
         public override string Value {
             get {
+                if(RangeControl == null) return string.Empty;
                 var range = RangeControl.SelectedRange;
                 return range.Minimum + " - " + range.Maximum;
             }
@@ -268,7 +269,7 @@ namespace DevExpress.XtraEditors {
         }
         /// <summary>
         /// The page areas are the parts of the scroll bar on either side of the viewport thumb; the
-        /// left or top one runs from coordinate 0 to the thumb's near edge.
+        /// left or top one runs from the start of ScrollBarAreaBounds to the thumb's near edge.
         /// </summary>
         public override Rectangle ClientBounds {
             get {
@@ -276,8 +277,8 @@ namespace DevExpress.XtraEditors {
                 var bounds = ViewInfo.ScrollBarThumbBounds;
                 if(IsLeft)  {
                     if(RangeControl.RangeViewInfo.IsHorizontal)
-                        return new Rectangle(0, bounds.Y, bounds.X - 0, bounds.Height);
-                    return new Rectangle(bounds.X, 0, bounds.Width, bounds.Y - 0);
+                        return new Rectangle(ViewInfo.ScrollBarAreaBounds.X, bounds.Y, bounds.X - ViewInfo.ScrollBarAreaBounds.X, bounds.Height);
+                    return new Rectangle(bounds.X, ViewInfo.ScrollBarAreaBounds.Y, bounds.Width, bounds.Y - ViewInfo.ScrollBarAreaBounds.Y);
                 }
                 // The right or bottom area runs from the thumb's far edge to the end of
                 // ScrollBarAreaBounds; for example, a thumb ending at 120 in an area ending at 200
