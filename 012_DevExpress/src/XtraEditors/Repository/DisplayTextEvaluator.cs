@@ -90,7 +90,7 @@ namespace DevExpress.XtraEditors.Repository {
 			Int64 flagValue = Convert.ToInt64(editValue);
 			foreach(var val in GetItemValues(flagValue == 0)) {
 				Int64 intVal = Convert.ToInt64(val);
-				bool flag = (intVal > 0 && (flagValue & intVal) == intVal) || (intVal == 0 && flagValue == 0);
+				bool flag = (intVal != 0 && (flagValue & intVal) == intVal) || (intVal == 0 && flagValue == 0);
 				if(flag)
 					ret += GetFormatItemDisplayText(val);
 			}
