@@ -194,7 +194,7 @@ namespace DevExpress.XtraEditors.Repository {
 			DevExpress.Drawing.DXStringTrimming trimming = ToStringTrimming(info.Appearance.TextOptions.Trimming);
 			TextAlignment textAlignment = TextAlignmentConverter.ToTextAlignment(alignment, info.Appearance.TextOptions.VAlignment);
 			WordWrap wordWrap = info.Appearance.TextOptions.WordWrap;
-			bool wrapping = wordWrap == WordWrap.NoWrap || wordWrap == WordWrap.Default;
+			bool wrapping = wordWrap == WordWrap.Wrap || wordWrap == WordWrap.Default;
 			BrickStringFormat stringFormat = BrickStringFormat.Create(textAlignment, wrapping, trimming, info.Appearance.TextOptions.RightToLeft);
 			style.TextAlignment = textAlignment;
 			style.Font = DevExpress.Drawing.Internal.SystemDrawingConverter.CreateDXFont(info.Appearance.Font);
