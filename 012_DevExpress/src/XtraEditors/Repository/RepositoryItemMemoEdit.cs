@@ -68,7 +68,7 @@ namespace DevExpress.XtraEditors.Repository {
             DevExpress.Drawing.DXStringFormatFlags flags = DevExpress.Drawing.DXStringFormatFlags.LineLimit | DevExpress.Drawing.DXStringFormatFlags.NoClip;
             DevExpress.Utils.WordWrap wordWrap = info.Appearance.TextOptions.WordWrap;
             bool noWrap = wordWrap == DevExpress.Utils.WordWrap.NoWrap || wordWrap == DevExpress.Utils.WordWrap.Default;
-            if(!noWrap) flags |= DevExpress.Drawing.DXStringFormatFlags.NoWrap;
+            if(noWrap) flags |= DevExpress.Drawing.DXStringFormatFlags.NoWrap;
             // A new format is built instead of editing the existing one. Alignment, hotkey prefix,
             // trimming and prototype kind are copied, the vertical alignment comes from the
             // appearance, and the flags are the ones computed above.
