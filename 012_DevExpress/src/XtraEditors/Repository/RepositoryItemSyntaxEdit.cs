@@ -46,6 +46,8 @@ namespace DevExpress.XtraEditors.Repository
         protected internal override object DoParseEditValue(object val, out bool handled)
         {
             string str = val as string;
+            if (str == null)
+                return base.DoParseEditValue(val, out handled);
             // Text set while the mask box is updating internally is passed through as is; other
             // string values get line breaks in CRLF form when the converter reports they need it.
             if (OwnerEditCore != null && !OwnerEditCore.IsMaskBoxUpdateInternal && LineBreakConverter.Default.ShouldConvertToCRLF(str))
