@@ -910,7 +910,7 @@ namespace DevExpress.XtraEditors {
         [DevExpress.Utils.Localization.DXCategory(CategoryName.Appearance)]
         public virtual object Images {
             get { return images; }
-            set { images = value; }
+            set { if(images == value) return; images = value; OnPropertiesChanged(); }
         }
         object images;
         
