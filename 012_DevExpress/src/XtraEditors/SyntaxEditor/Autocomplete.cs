@@ -401,8 +401,8 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
             // before the word is already a quote. With WordStartIndex 0 this looks at the line's
             // first char.
             if (kw.QuoteWhitespace && ContainsWhitespace(kw)) {
-                var ch = line[Math.Max(0, ctx.WordStartIndex - 1)];
-                bool isQuote = object.Equals(ch, '\'') || object.Equals(ch, '"');
+                int chInd = Math.Max(0, ctx.WordStartIndex - 1);
+                bool isQuote = chInd < line.Length && (object.Equals(line[chInd], '\'') || object.Equals(line[chInd], '"'));
                 if (!isQuote)
                     return "'" + kw.Keyword + "'";
             }
