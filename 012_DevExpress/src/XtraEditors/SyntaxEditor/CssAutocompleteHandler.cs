@@ -101,7 +101,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 					if (balance == 0) {
 						for (int j = 0; j < newLine.Length; j++)
 							if (newLine[j] == '\t')
-								newLine.Remove(j, 1);
+								newLine = newLine.Remove(j--, 1);
 						break;
 					} else
 						balance--;
