@@ -390,7 +390,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
                             else
                                 result.Add(name, new List<int>() { pos });
                         }
-                        searchFor = SearchFor.ClassStart;
+                        searchFor = ch == '.' ? SearchFor.ClassEnd : SearchFor.ClassStart;
                         className = -1;
                     }
                 }
