@@ -161,8 +161,8 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 			var initialToken = token;
 			Stack<int> parenthesis = new Stack<int>();
 			TokenType searchForType = initialToken.TokenType == TokenType.CloseParenthesis ? TokenType.OpenParenthesis : TokenType.CloseParenthesis;
-			// Searching backward starts from the token end, forward from its start.
-			while((token = helper.GetNeighborToken(initialToken.TokenType == TokenType.CloseParenthesis ? token.PositionEnd : token.Position, initialToken.TokenType == TokenType.CloseParenthesis)) != null) {
+			// Searching backward starts from the token start, forward from its end.
+			while((token = helper.GetNeighborToken(initialToken.TokenType == TokenType.CloseParenthesis ? token.Position : token.PositionEnd, initialToken.TokenType == TokenType.CloseParenthesis)) != null) {
 				if(token.TokenType == initialToken.TokenType) {
 					parenthesis.Push(token.Position);
 					continue;
