@@ -30,15 +30,18 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
         TextureBrush CreateBrush(Color color, float factor) {
             int size = GetBrushSize(factor);
             Bitmap map = new Bitmap(size, size);
-            using(Graphics g = Graphics.FromImage(map)) {
+            using(Graphics g = Graphics.FromImage(map))
+            using(Pen pen = new Pen(color, factor)) {
                 g.SmoothingMode = SmoothingMode.HighQuality;
                 float delta = size / 2f;
                 // Two Bezier halves over one tile make a single wave period that repeats
                 // seamlessly when tiled.
-                g.DrawBezier(new Pen(color, factor), new PointF(-delta, delta), PointF.Empty, new PointF(0, size), new PointF(delta, delta));
-                g.DrawBezier(new Pen(color, factor), new PointF(delta, delta), new PointF(size, 0), new PointF(size, size), new PointF(delta * 3, delta));
+                g.DrawBezier(pen, new PointF(-delta, delta), PointF.Empty, new PointF(0, size), new PointF(delta, delta));
+                g.DrawBezier(pen, new PointF(delta, delta), new PointF(size, 0), new PointF(size, size), new PointF(delta * 3, delta));
             }
-            return new TextureBrush(map);
+            TextureBrush result = new TextureBrush(map);
+            map.Dispose();
+            return result;
         }
         float Factor { get; set; }
         Color Color { get; set; }
