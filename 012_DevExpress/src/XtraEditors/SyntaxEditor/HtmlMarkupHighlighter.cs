@@ -486,8 +486,12 @@ namespace DevExpress.XtraEditors.SyntaxEditor
             // is then snapped to the start of the tag name so every column of one name shares one
             // cache entry.
             HtmlHighlightElement pair = GetTagNameUnderCursor(highlight, lineIndex, hotTrackPosition - captureInfo.StartIndex);
-            if (pair != null)
-                index = pair.ColumnIndex;
+            if (pair == null)
+            {
+                highlight.HotTrackState = null;
+                return;
+            }
+            index = pair.ColumnIndex;
 
             HtmlHighlightTagState state = highlight.HotTrackState;
             if (state != null && state.LineIndex == lineIndex && state.CharIndex == index)
@@ -536,7 +540,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor
             {
                 // A backslash followed by the quote skips both characters so an escaped quote does
                 // not end the string; an unterminated string runs to end of text.
-                if (text[index] == '\\' && IsSymbol(text, index, '\''))
+                if (text[index] == '\\' && IsSymbol(text, index + 1, '\''))
                     index = index + 2;
                 else if (text[index] == '\'')
                 {
@@ -557,7 +561,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor
             index++;
             while (index < text.Length)
             {
-                if (text[index] == '\\' && IsSymbol(text, index, '"'))
+                if (text[index] == '\\' && IsSymbol(text, index + 1, '"'))
                     index = index + 2;
                 else if (text[index] == '"')
                 {
@@ -869,6 +873,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor
                         {
                             searchFor = SearchFor.ClassEnd;
                             startIndex = i;
+                            // A name starting on the last character is read again in the ClassEnd state.
+                            if (i == line.Length - 1)
+                                i--;
                         }
                         break;
                     case SearchFor.ClassEnd:
@@ -879,9 +886,8 @@ namespace DevExpress.XtraEditors.SyntaxEditor
                         if (char.IsWhiteSpace(c) | eol)
                         {
                             var len = i - startIndex;
-                            // Includes the final character; note a one-character trailing token
-                            // such as "x" starting on the last index never reaches the ClassEnd
-                            // state and is skipped.
+                            // Includes the final character, also for a one-character trailing
+                            // token such as "x", which ClassStart passes on to this state.
                             if (eol) len += 1;
                             if (len > 0)
                             {
@@ -913,6 +919,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor
                         {
                             searchFor = SearchFor.ClassEnd;
                             startIndex = i;
+                            // A name starting on the last character is read again in the ClassEnd state.
+                            if (i == line.Length - 1)
+                                i--;
                         }
                         break;
                     case SearchFor.ClassEnd:
@@ -963,6 +972,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor
                             {
                                 searchFor = SearchFor.ClassEnd;
                                 startIndex = i;
+                                // A name starting on the last character is read again in the ClassEnd state.
+                                if (i == line.Length - 1)
+                                    i--;
                             }
                             break;
                         case SearchFor.ClassEnd:
@@ -973,7 +985,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor
                                 | eol)
                             {
                                 var len = i - startIndex;
-                                if (eol) len += 1;
+                                if (eol && !(char.IsWhiteSpace(c) || c == ',' || c == '}' || c == ';')) len += 1;
                                 if (len > 0)
                                 {
                                     var classEl = line.Substring(startIndex, len);
