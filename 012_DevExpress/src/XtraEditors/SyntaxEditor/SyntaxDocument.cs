@@ -133,7 +133,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 					int charIndex = last;
 					for(; charIndex >= 0 && substringBytes[charIndex] == bytes[index + charIndex]; charIndex--) { }
 					// index / 2 yields a char index only when the match starts on an even byte.
-					if(charIndex < 0) result.Add(new SearchRange(index / 2, substringLength));
+					if(charIndex < 0 && index % 2 == 0) result.Add(new SearchRange(index / 2, substringLength));
 					byte nextChar = bytes[Math.Max(index + charIndex, 0)];
 					// Shift is at least one byte, so the loop always ends.
 					index += Math.Max(charOffsets[nextChar] - substringBytesLength + charIndex + 1, 1);
@@ -186,14 +186,16 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 		internal void ReplaceAll(SyntaxEditSearchTable searchTable, string replace) {
 			Document doc = new Document(OwnerCore);
 			doc.SetText(replace, true, false);
-			// replaceOffset carries across ranges of one line and resets per line, so each later
+			// The offset carries across ranges of one line and resets per line, so each later
 			// range is shifted by the growth from earlier replacements.
 			foreach(var range in searchTable) {
 				this.replaceOffset = 0;
+				int lineOffset = 0;
 				for(int i = 0; i < range.Value.Count; i++) {
 					SearchRange r = range.Value[i];
-					r.Move(replaceOffset);
+					r.Move(lineOffset);
 					Replace(range.Key, r, doc);
+					lineOffset += replaceOffset;
 				}
 			}
 			this.replaceOffset = 0;
