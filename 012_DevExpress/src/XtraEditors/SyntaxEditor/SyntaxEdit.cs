@@ -679,7 +679,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
         internal bool EnsureRowContainsError(int rowHandle) {
             // Both checks require annotations to be shown; error lookup also needs a highlighter
             // to be assigned.
-            return EditController.QueryShowAnnotations() && Highlighter.EnsureRowContainsError(rowHandle);
+            return EditController.QueryShowAnnotations() && Highlighter != null && Highlighter.EnsureRowContainsError(rowHandle);
         }
         internal bool EnsureRowContainsSearchResult(int rowHandle) {
             return EditController.QueryShowAnnotations() && SearchContains(rowHandle);
