@@ -67,7 +67,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 		private bool HandleMultilineTab() {
 			int line1 = Controller.Caret.State.SelectionStartLine;
 			int line2 = Controller.Caret.State.SelectionEndLine;
-			if(line1 < 0 || line2 < 0) return false;
+			if(line1 < 0 || line2 < 0 || line1 == line2) return false;
 			if(line1 > line2) {
 				int temp = line1;
 				line1 = line2;
@@ -175,7 +175,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 					break;
 				}
 			}
-			return index;
+			return Math.Max(0, index);
 		}
 		#endregion
 		#region ScrollToCaret
