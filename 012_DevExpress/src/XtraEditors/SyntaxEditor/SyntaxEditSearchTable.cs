@@ -58,9 +58,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 				indexByKey.Remove(key);
 			}
 			var ret = core.Remove(key);
-			// The next index becomes Count - 1, not Count, so an Add after a Remove can reuse an
-			// index still held by another key and throw on the duplicate.
-			index = core.Count - 1;
+			// The next index follows the highest index still held, so an Add after a Remove
+			// never reuses an index held by another key.
+			index = keyByIndex.Count == 0 ? 0 : keyByIndex.Keys.Max() + 1;
 			return ret;
 		}
 		public bool TryGetValue(int key, out List<SearchRange> value) {
@@ -70,9 +70,12 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 			get {
 				return core[key];
 			}
-			// The setter replaces only the ranges; it never assigns a position index to a new key.
+			// The setter replaces the ranges of a known key; a new key gets a position index as in Add.
 			set {
-				core[key] = value;
+				if (core.ContainsKey(key))
+					core[key] = value;
+				else
+					Add(key, value);
 			}
 		}
 		public ICollection<int> Keys => core.Keys;
@@ -85,10 +88,12 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 		}
 		bool ICollection<KeyValuePair<int, List<SearchRange>>>.IsReadOnly => ((ICollection<KeyValuePair<int, List<SearchRange>>>)core).IsReadOnly;
 		/// <summary>
-		/// Removes from the core only; the index maps keep the entry.
+		/// Removes the entry from the core and from the index maps.
 		/// </summary>
 		bool ICollection<KeyValuePair<int, List<SearchRange>>>.Remove(KeyValuePair<int, List<SearchRange>> item) {
-			return ((ICollection<KeyValuePair<int, List<SearchRange>>>)core).Remove(item);
+			if (!((ICollection<KeyValuePair<int, List<SearchRange>>>)core).Contains(item))
+				return false;
+			return Remove(item.Key);
 		}
 		void ICollection<KeyValuePair<int, List<SearchRange>>>.CopyTo(KeyValuePair<int, List<SearchRange>>[] array, int arrayIndex) {
 			((ICollection<KeyValuePair<int, List<SearchRange>>>)core).CopyTo(array, arrayIndex);
