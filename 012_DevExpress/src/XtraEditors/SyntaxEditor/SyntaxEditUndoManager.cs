@@ -46,6 +46,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
         }
 
         public void Redo() {
+            PushCurrent();
             SyntaxDocumentState stateToApply = PopRedoState();
             if(stateToApply == null)
                 return;
@@ -318,6 +319,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
             return item;
         }
         void Push(SyntaxDocumentState state) {
+            ClearRedo();
             undoRedoStack.Add(state);
             ++currentState;
         }
