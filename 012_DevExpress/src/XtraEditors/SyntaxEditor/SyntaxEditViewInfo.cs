@@ -47,9 +47,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 			// Milliseconds are turned into ticks (10,000 per ms) to compare with DelayTicks and
 			// AnimationLength.
 			float elapsedTicks = sw.ElapsedMilliseconds * 10000f;
-			// Before the delay has passed, progress stays at 0. After that the full elapsed time
-			// is used, not the time minus the delay.
-			float delay = elapsedTicks < DelayTicks ? 0 : elapsedTicks;
+			// Before the delay has passed, progress stays at 0. After that the elapsed time minus
+			// the delay is used.
+			float delay = elapsedTicks < DelayTicks ? 0 : elapsedTicks - DelayTicks;
 			return Math.Min(1, delay / AnimationLength);
 		}
 		protected override void FrameStepCore(float k) {
@@ -349,7 +349,7 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
 			}
 			// An offset past the end is clamped to the end of the last line.
 			lineIndex = linesCount - 1;
-			charIndex = prevIndex - newLinechars;
+			charIndex = lineLength;
 		}
 		public void HighlightErrors(TextEditCustomHighlightTextEventArgs e) {
 			if(Errors == null) return;
