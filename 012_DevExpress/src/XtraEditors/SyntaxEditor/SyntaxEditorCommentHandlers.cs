@@ -219,9 +219,8 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
                 line.SelectionStart = s;
                 line.SelectionLength = e - s;
             }
-            // A caret index of 0 is left as it is, the same as the -1 used when the caret is not
-            // on this line.
-            if(c > 0) {
+            // A caret index of -1, used when the caret is not on this line, is left as it is.
+            if(c >= 0) {
                 caretState.CharIndex = c;
             }
         }
