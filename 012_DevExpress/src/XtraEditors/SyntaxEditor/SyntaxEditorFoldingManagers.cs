@@ -42,13 +42,14 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
             return result == null || result.IsEmpty;
         }
         /// <summary>
-        /// The inserted slots are null, not new markers. Code that reads them before they are
-        /// replaced has to allow for that.
+        /// The inserted slots get new markers, which are replaced on the next update.
         /// </summary>
         public virtual void InsertRange(int start, int count) {
             if (lineMarkers == null)
                 return;
             LineFoldingMarker[] items = new LineFoldingMarker[count];
+            for (int i = 0; i < count; i++)
+                items[i] = new LineFoldingMarker();
             lineMarkers.InsertRange(start, items);
         }
         public virtual void RemoveRange(int start, int count) {
@@ -482,10 +483,9 @@ namespace DevExpress.XtraEditors.SyntaxEditor {
                 return lineIndex - 1;
             int min = lineIndex - 1;
             CssHighlightElement topElement;
-            // This looks up the current line, not the previous one, and uses the close line of its
-            // element.
-            if (!lineMarkers[min].Visible && result.Classes.TryGetValue(lineIndex, out topElement)) {
-                min = Math.Min(min, topElement.Close.LineIndex);
+            // This looks up the rule that closes on the previous line and steps to its open line.
+            if (!lineMarkers[min].Visible && result.Classes.TryGetValue(lineMarkers[min].OpenLineIndex, out topElement)) {
+                min = Math.Min(min, topElement.LineIndex);
             }
             return min;
         }
