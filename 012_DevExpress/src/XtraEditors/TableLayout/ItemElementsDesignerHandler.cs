@@ -171,7 +171,11 @@ namespace DevExpress.XtraEditors.TableLayout {
         }
 
         public override void OnKeyDown(KeyEventArgs e) {
-            if(e.KeyData == Keys.Escape && IsDraggingElement) OnElementDrop(cancel: true);
+            if(e.KeyData == Keys.Escape && IsDraggingElement) {
+                OnElementDrop(cancel: true);
+                IsDraggingElement = false;
+                DragElement = null;
+            }
         }
 
         List<TileItemElement> HitElements {
