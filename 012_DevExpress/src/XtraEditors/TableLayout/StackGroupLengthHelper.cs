@@ -54,18 +54,15 @@ public class StackGroupLengthHelper {
         foreach(var group in groupsWithRelativeLength) {
             //если длина 0 - можно сразу спрятать
             if(group.Length.Value == 0) {
-                // A lone zero-share group keeps its previous actual length.
-                if(groupsWithRelativeLength.Count > 1) {
-                    group.SetAcutalLength(0);
-                }
+                // A zero-share group always gets a zero actual length.
+                group.SetAcutalLength(0);
                 continue;
             }
 
             // E.g. 100 px left, shares 1 and 3: the first gets (int)(100 * 0.25) = 25.
             int maxAllowedWidth = (int)(remainingLength * (group.Length.Value / sectionCount));
-            // The first argument is null here, so this check always passes and every nonzero share
-            // is kept.
-            if(CalcGroupVisibility(null, maxAllowedWidth)) {
+            // A share whose computed length is zero or below is hidden.
+            if(CalcGroupVisibility(group, maxAllowedWidth)) {
                 calculatedGroups.Add(group);
             } else {
                 group.SetAcutalLength(0);
