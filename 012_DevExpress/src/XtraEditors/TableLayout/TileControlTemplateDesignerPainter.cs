@@ -11,12 +11,10 @@ namespace DevExpress.XtraEditors.TableLayout {
 			DrawFieldDesignRect(e, info);
 		}
 		/// <summary>
-		/// A field-bound element returns before any drawing. The DrawFieldDesignRect call below
-		/// therefore only ever sees unbound elements and draws nothing for them.
+		/// A field-bound element shows its field name as text. The DrawFieldDesignRect call below
+		/// then draws its binding marker; for unbound elements it draws nothing.
 		/// </summary>
 		protected override void DrawItemSimpleTextCore(TileControlInfoArgs e, TileItemElementViewInfo elementInfo) {
-			var element = elementInfo.Element as TemplatedItemElement;
-			if(element != null && element.DrawAsField) return;
 			base.DrawItemSimpleTextCore(e, elementInfo);
 			DrawFieldDesignRect(e, elementInfo);
 		}
