@@ -120,7 +120,7 @@ namespace DevExpress.XtraEditors.TextEditController.Caret
             if (selectionReversed)
                 LineSetSelection(line, line.Length, 0);
             else
-                LineSetSelection(line, start, start - GetLeadingCharIndex());
+                LineSetSelection(line, start, GetLeadingCharIndex() - start);
         }
         public int SelectionStartLine { get; set; }
         public int SelectionEndLine { get; set; }
