@@ -212,13 +212,13 @@ namespace DevExpress.XtraEditors.TextEditController.IME {
 
         /// <summary>
         /// Saves the caret line and caret index that composition updates are built on. An index
-        /// past the end is pulled back to length − 1.
+        /// past the end is pulled back to the line length.
         /// </summary>
         private void Reset() {
             originalCaretPosition = CaretState.GetLeadingCharIndex();
             originalText = editController.Document.Lines[CaretState.LineIndex].Text;
             if(originalCaretPosition > originalText.Length)
-                originalCaretPosition = originalText.Length - 1;
+                originalCaretPosition = originalText.Length;
         }
         #endregion
 
