@@ -156,7 +156,6 @@ namespace DevExpress.XtraEditors.TextEditController.InputHandler {
 		/// </summary>
 		public void Append(string text) {
 			if(text == null) return;
-			if(String.Equals(text, innerText)) return;
 			string[] newLines = text.Split(lineSeparators, StringSplitOptions.None);
 			if(newLines.Length == 0)
 				return;
@@ -367,8 +366,8 @@ namespace DevExpress.XtraEditors.TextEditController.InputHandler {
 		public virtual void InsertLineBreak(int lineIndex, int cp) {
 			string lineBreak = GetLineBreak();
 			int breakLen = lineBreak.Length;
-			// The check uses cp plus the break length, not the whole text length.
-			if(!QueryInsertChar(cp + breakLen))
+			// The check uses the whole text length plus the break length.
+			if(!QueryInsertChar(Owner.TextLength + breakLen))
 				return;
 			Document doc = new Document(Owner);
 			doc.SetText(lineBreak, true, false);
