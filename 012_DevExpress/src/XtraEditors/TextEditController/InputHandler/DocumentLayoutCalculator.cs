@@ -185,7 +185,7 @@ namespace DevExpress.XtraEditors.TextEditController.InputHandler {
                             lineTop += j == 1 ? height : currentHeight;
                             segment = block.Segments[j];
                             partSize = segment.Size;
-                            segment.LocalTextBounds = new Rectangle(padding.Left, lineTop, partSize.Width, partSize.Height);
+                            segment.LocalTextBounds = new Rectangle(padding.Left, lineTop + padding.Top, partSize.Width, partSize.Height);
                             segment.SubLineIndex = subLineIndex;
                             c = maxWidth - partSize.Width - padding.Horizontal;
                             if(j != partCount - 1) {
