@@ -1285,7 +1285,7 @@ namespace DevExpress.XtraEditors.TextEditController.Rendering.Uniscribe {
             color = DXSkinColorHelper.GetDXSkinColor(color, Owner.LookAndFeel);
             if(hdc == IntPtr.Zero) {
                 if (cornerRadius <= 0) 
-                    cache.FillRectangle(color, rect);
+                    cache.DrawRoundedRectangle(color, width, Rectangle.Round(rect), new CornerRadius(0));
                 else  
                     cache.DrawRoundedRectangle(color, width, Rectangle.Round(rect), new CornerRadius(cornerRadius));
             }
