@@ -261,12 +261,11 @@ namespace DevExpress.XtraEditors.TextEditController
         /// <summary>
         /// Skipped when the text holds a backslash past its first character, since history entries
         /// are not paths. A second pass matches "/"+text and turns hits into path form: leading
-        /// char removed, '/' to '\' and "%20" to a space. Note count is reset to 0 here, so
-        /// anything already in result is overwritten.
+        /// char removed, '/' to '\' and "%20" to a space. Matches are appended after any entries
+        /// already in result.
         /// </summary>
         private void GetHistoryAutoCompleteStringsCore(string[] result, string text, ref int count)
         {
-            count = 0;
             if (text.IndexOf('\\') <= 0)
             {
                 object history = this.History;
@@ -300,7 +299,7 @@ namespace DevExpress.XtraEditors.TextEditController
         {
             string[] rgelt = new string[1];
             long num = 1L;
-            while (enumString.Next(1, rgelt, ref num) == 0)
+            while ((count < MaxArraySize) && (enumString.Next(1, rgelt, ref num) == 0))
             {
                 string str = rgelt[0];
                 if (str.Length < textLength)
