@@ -3155,13 +3155,12 @@ namespace DevExpress.XtraEditors.TextEditController {
                 private void DoClear(ref Message m) {
                     using(var marker = new ManagerChangesMarker(this)) {
                         if(Manager.Delete()) {
-                            // When the manager's result equals a plain line delete, the message is
-                            // passed on to normal processing. This re-enters DoWndProc, which
-                            // raises wndProcDepth, so the sync is still deferred to the outermost
-                            // exit.
+                            // When the manager's result equals a plain line delete, the document
+                            // performs the plain delete itself, as the Delete key does. The sync is
+                            // still deferred to the outermost exit.
                             if (Manager.DisplayText == Controller.Document.GetLineDelText(Controller.Caret.State.LineIndex))
                             {
-                                Controller.BeforeWndProc(ref m);
+                                Controller.ProcessDeleteKey(false);
                             }
                         }
                         else {
@@ -3406,7 +3405,7 @@ namespace DevExpress.XtraEditors.TextEditController {
                 if(newCharIndex < 0) {
                     // Crossing to the previous line happens only when the caret was at 0 and a
                     // previous line exists; the caret then goes to that line's end.
-                    if(lineIndex == 0 || charIndex > 0)
+                    if(lineIndex == 0 || charIndex >= 0)
                         newCharIndex = 0;
                     else {
                         lineIndex = GetPreviousVisibleLineIndex(lineIndex);
