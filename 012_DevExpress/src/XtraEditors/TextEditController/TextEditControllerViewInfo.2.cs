@@ -227,9 +227,9 @@ namespace DevExpress.XtraEditors.TextEditController {
 				Rectangle result = EditOwner.MaskBoxRect;
 				ScrollUIMode vScrollMode = ScrollBarBase.GetUIMode(ScrollInfo.VScroll);
 				ScrollUIMode hScrollMode = ScrollBarBase.GetUIMode(ScrollInfo.HScroll);
-				if(ScrollInfo.HScrollVisible && vScrollMode != ScrollUIMode.Touch)
+				if(ScrollInfo.HScrollVisible && hScrollMode != ScrollUIMode.Touch)
 					result.Height -= scrollInfo.HScrollHeight;
-				if(ScrollInfo.VScrollVisible && hScrollMode != ScrollUIMode.Touch) {
+				if(ScrollInfo.VScrollVisible && vScrollMode != ScrollUIMode.Touch) {
 					Skins.SkinPaddingEdges margins = ElementsLookAndFeel.GetPaddingEdges(EditorsSkins.OptEditorVScrollMargins);
 					result.Width -= ScrollInfo.VScrollWidth + margins.Right;
 					if(IsRightToLeft)
