@@ -69,7 +69,7 @@ namespace DevExpress.XtraEditors.TextEditCore.Animations {
 			}
 			else {
 				var value = GetValue();
-				var diff = 1f - value;
+				var diff = value;
 				ForcedShow = true;
 				this.StartMs = timerElapsed - (long)(diff * ForcedShowMs);
 			}
