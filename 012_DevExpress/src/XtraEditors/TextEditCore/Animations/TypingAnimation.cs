@@ -5,11 +5,13 @@ namespace DevExpress.XtraEditors.TextEditCore.Animations {
 	class TypingAnimation : BaseAnimationInfo {
 		/// <summary>
 		/// The frame count is 10000 times animLength divided by 300, with 300 passed as the frame
-		/// interval. Most of the stored members are never assigned here, so they keep their default
+		/// interval. Some of the stored members are never assigned here, so they keep their default
 		/// values.
 		/// </summary>
 		public TypingAnimation(TextEdit textEdit, int startChar, int endChar, int animLength) : base(textEdit, textEdit.EditController.AnimationId, (int)(10000L * animLength / 300), 300) {
 			TextEditControllerControl = textEdit.EditController;
+			StartChar = startChar;
+			EndChar = endChar;
 		}
 		SplineAnimationHelper TypeSplineHelper { get; }
 		public TextEditController.TextEditController TextEditControllerControl { get; }
