@@ -339,7 +339,7 @@ namespace DevExpress.XtraEditors {
         protected override bool GetDragItemInsertAfter(TileControlDropItemInfo input) {
             TileControlAdaptiveDropItemInfo item = input as TileControlAdaptiveDropItemInfo;
             // Any other drop info falls back to the base rule.
-            if (item == null) return base.GetDragItemInsertAfter(item);
+            if (item == null) return base.GetDragItemInsertAfter(input);
             return item.InsertAfter;            
         }
     }
