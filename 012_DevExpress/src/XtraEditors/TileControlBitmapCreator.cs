@@ -53,9 +53,9 @@ namespace DevExpress.XtraEditors {
 			if(provider.DirectXPaint != null) {
 				return provider.DirectXPaint.DrawToBitmap(sz, offset, cache => render(cache), scaleDPI);
 			}
-			// The scale helper is not forwarded on the fallback path, so the base renders with
-			// scaleDPI left at null.
-			return base.Create(sz, offset, cache => render(cache), useAdvancedTextRendering);
+			// The scale helper is forwarded on the fallback path, so the base renders with the
+			// same scaleDPI.
+			return base.Create(sz, offset, cache => render(cache), useAdvancedTextRendering, scaleDPI);
 		}
 		protected internal override bool IsDisposed { get { return provider.IsDisposed; } }
 	}
