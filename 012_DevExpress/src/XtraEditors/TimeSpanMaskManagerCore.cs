@@ -38,7 +38,7 @@ namespace DevExpress.XtraEditors {
                 int nextIndex = currentIndex;
                 do {
                     nextIndex--;
-                } while(nextIndex > 0 && !FormatInfo[nextIndex].Editable);
+                } while(nextIndex >= 0 && !FormatInfo[nextIndex].Editable);
                 if(nextIndex < 0) return false;
                 TimeSpanNumericRangeElementEditor nextEditor = ((DateTimeMaskFormatElementEditable)FormatInfo[nextIndex]).CreateElementEditor(NonEmptyCurrentValue) as TimeSpanNumericRangeElementEditor;
                 return SpinAction(isUp, nextEditor, nextIndex);
