@@ -11,7 +11,7 @@ namespace DevExpress.XtraEditors {
         /// </summary>
         [LogifyIgnoreException]
         public static void ThrowInvalidTokenException(TokenEditToken token, string propertyName, Exception innerException = null) {
-            throw new InvalidOperationException(GetInvalidTokenExceptionMessage(token, "TokenEditToken.Value"), innerException);
+            throw new InvalidOperationException(GetInvalidTokenExceptionMessage(token, propertyName), innerException);
         }
         [LogifyIgnoreException]
         public static void ThrowInvalidArgumentTypeException(string expectedTypeName) {
