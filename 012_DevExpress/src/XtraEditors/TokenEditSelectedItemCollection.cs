@@ -607,13 +607,12 @@ namespace DevExpress.XtraEditors {
 		}
 		bool UpdateArray(TokenEditSelectedItemCollection selectedItems, Array array, Array resultArray) {
 			// An array cannot be resized, so the result is a new array sized to the selection.
-			// Values are copied only where the old array had a slot, so a longer selection leaves
-			// the extra result slots at their default. The return value reports whether the
-			// contents differ.
+			// Every selected value is copied, including those beyond the old array's length.
+			// The return value reports whether the contents differ.
 			bool equals = array.Length == selectedItems.Count;
-			for(int i = 0; i < array.Length; i++) {
+			for(int i = 0; i < Math.Max(array.Length, resultArray.Length); i++) {
 				object val = i < selectedItems.Count ? selectedItems[i].Value : null;
-				if(!object.Equals(array.GetValue(i), val)) equals = false;
+				if(i >= array.Length || !object.Equals(array.GetValue(i), val)) equals = false;
 				if(i < resultArray.Length) resultArray.SetValue(val, i);
 			}
 			return !equals;
@@ -724,8 +723,8 @@ namespace DevExpress.XtraEditors {
 		/// <summary>
 		/// Splits a flag value into its single-bit members, highest bit first. Bit n (counting from
 		/// 1) maps to 1 for n = 1 and to 2 &lt;&lt; (n - 2) otherwise, which is 2^(n-1). Example:
-		/// 13 (binary 1101) gives 8, 4, 1 after the reverse. A negative value keeps the sign bit
-		/// set under arithmetic shift, so the loop needs x to reach zero to end.
+		/// 13 (binary 1101) gives 8, 4, 1 after the reverse. The shift is unsigned, so a negative
+		/// value also reaches zero and the loop ends.
 		/// </summary>
 		protected List<Enum> GetEnumValues(int baseVal, Type enumType) {
 			int x = baseVal; List<Enum> values = new List<Enum>();
@@ -736,7 +735,7 @@ namespace DevExpress.XtraEditors {
 						values.Add((Enum)Enum.ToObject(enumType, deg));
 					else values.Add((Enum)Enum.ToObject(enumType, 2 << (deg - 2)));
 				}
-				x >>= 1;
+				x = (int)((uint)x >> 1);
 				deg++;
 			}
 			if(values.Count > 1) values.Reverse();
