@@ -170,7 +170,7 @@ namespace DevExpress.XtraEditors.ViewInfo {
 			get {
 				// Outside skin mode every link default colour is fixed; in skin mode an empty skin
 				// colour falls back to the same fixed colour.
-				if(this.LookAndFeel.ActiveStyle != ActiveLookAndFeelStyle.Skin) return Color.Purple;
+				if(this.LookAndFeel.ActiveStyle != ActiveLookAndFeelStyle.Skin) return Color.Blue;
 				Color color = EditorsSkins.GetSkin(LookAndFeel.ActiveLookAndFeel).Colors.GetColor(EditorsSkins.SkinHyperlinkTextColor, Color.Blue);
 				if(color.IsEmpty) color = Color.Blue;
 				return color;
