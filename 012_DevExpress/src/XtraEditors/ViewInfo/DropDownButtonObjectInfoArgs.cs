@@ -14,6 +14,11 @@ namespace DevExpress.XtraEditors.ViewInfo {
 		EditorButtonObjectInfoArgs arrowButtonInfo;
 		EditorButtonObjectInfoArgs baseButtonInfo;
 		public DropDownButtonObjectInfoArgs(DropDownButtonViewInfo viewInfo, EditorButton button, AppearanceObject style) : base(button, style) {
+			this.viewInfo = viewInfo;
+			baseButtonInfo = new EditorButtonObjectInfoArgs(new EditorButton(ButtonPredefines.Glyph), style);
+			arrowButtonInfo = new EditorButtonObjectInfoArgs(new EditorButton(ButtonPredefines.Plus), style);
+			baseButtonInfo.BuiltIn = false;
+			baseButtonInfo.ParentButtonInfo = arrowButtonInfo.ParentButtonInfo = this;
 		}
 		public DropDownButtonObjectInfoArgs(GraphicsCache cache, DropDownButtonViewInfo viewInfo, EditorButton button, AppearanceObject backStyle) : base(cache, button, backStyle) {
 			this.viewInfo = viewInfo;
