@@ -90,7 +90,7 @@ namespace DevExpress.XtraEditors.ViewInfo {
             ClientRectangle = CalcClientRectangle();
             CalcCore(cache);
             if (Owner.IsRightToLeft)
-                DisplayRect = new Rectangle(Bounds.Right - DisplayRect.Right, Bounds.Top, DisplayRect.Width, DisplayRect.Height);
+                DisplayRect = new Rectangle(Bounds.Right - DisplayRect.Right, DisplayRect.Top, DisplayRect.Width, DisplayRect.Height);
             UpdateElementLocation();
             CalcDesignLinkBounds(cache);
             IsReady = true;
@@ -140,7 +140,7 @@ namespace DevExpress.XtraEditors.ViewInfo {
         }
         Rectangle CalcClientRectangleCore() {
             var htmlControl = (HtmlContentControl)Owner;
-            var padding = htmlControl.Padding;
+            var padding = htmlControl.ScaleDPI.ScalePadding(htmlControl.Padding);
             Rectangle result = Bounds;
             result.X += padding.Left;
             result.Width -= padding.Horizontal;
