@@ -97,6 +97,7 @@ namespace DevExpress.XtraEditors.ViewInfo {
                         // offset + width is the offset before the subtraction, so the item is
                         // clipped at ItemsRect.X.
                         width = Math.Min(width, offset + width - ViewInfo.ItemsRect.X);
+                        offset += itemInfo.Bounds.Width - width;
                     }
                     else {
                         // Clipped at the right edge of the items area.
