@@ -438,8 +438,9 @@ namespace DevExpress.XtraEditors.ViewInfo {
         public override Size CalcTextBestSize(GraphicsCache cache, Rectangle bounds, params AppearanceObject[] appearances) {
             var size = Size.Empty;
             var text = textGetter(info);
-            // With empty text, the cached layouts from an earlier non-empty text are not cleared.
+            // With empty text, the cached layouts from an earlier non-empty text are cleared.
             if(string.IsNullOrEmpty(text)) {
+                stringInfoMap.Clear();
                 return size;
             }
             var list = new List<StringInfo>();
