@@ -456,9 +456,9 @@ namespace DevExpress.XtraEditors.ViewInfo {
             return new Size(itemsWidth, itemsHeight);
         }
         protected sealed override Point CalcIndicatorLocation(StepProgressBarItemViewInfo vi) {
-            // The indicator centre sits on the shared first half line (MinHalfs.Item1), so
+            // The indicator centre sits on the shared first half line (MaxHalfs.Item1), so
             // indicators in all items line up on one row whatever their text heights.
-            int y = vi.Bounds.Y + vi.ControlViewInfo.CompactItemsSizeInfo.MinHalfs.Item1 - vi.IndicatorSize.Height / 2;
+            int y = vi.Bounds.Y + vi.ControlViewInfo.CompactItemsSizeInfo.MaxHalfs.Item1 - vi.IndicatorSize.Height / 2;
             return new Point(vi.Bounds.GetCenterRect(vi.IndicatorSize).X, y);
         }
         protected override Point CalcFirstContentBlockLocation(StepProgressBarItemViewInfo vi) {
