@@ -38,13 +38,13 @@ namespace DevExpress.XtraEditors.ViewInfo {
 		protected override Rectangle CalcMaskBoxRect(Rectangle content, ref Rectangle contextImageBounds) {
 			Rectangle rect = base.CalcMaskBoxRect(content, ref contextImageBounds);
 			CalculatePanelRectangle(rect);
-			rect.Offset(PanelRectangle.Right, 0);
+			rect.Offset(PanelRectangle.Width, 0);
 			rect.Width -= PanelRectangle.Width;
 			return rect;
 		}
 		/// <summary>
-		/// Leaves PanelRectangle as it was when the owner is not a SyntaxEdit or when neither line
-		/// numbers nor folding are shown.
+		/// Leaves PanelRectangle as it was when the owner is not a SyntaxEdit, and clears it when
+		/// neither line numbers nor folding are shown.
 		/// </summary>
 		private void CalculatePanelRectangle(Rectangle client) {
 			TextEditController.TextEditController controller = OwnerEdit.EditController as TextEditController.TextEditController;
@@ -53,8 +53,10 @@ namespace DevExpress.XtraEditors.ViewInfo {
 				return;
 			bool showLineNumbers = syntaxEdit.ShowLineNumbers == DefaultBoolean.True;
 			bool showFoldingPanel = syntaxEdit.FoldingManager.Enabled;
-			if (!showLineNumbers && !showFoldingPanel)
+			if (!showLineNumbers && !showFoldingPanel) {
+				PanelRectangle = Rectangle.Empty;
 				return;
+			}
 			// Graphics are acquired for text measurement and released in the finally block, even
 			// if measuring throws.
 			GInfo.AddGraphicsCache(GInfo.Graphics, OwnerEdit.ScaleDPI);
