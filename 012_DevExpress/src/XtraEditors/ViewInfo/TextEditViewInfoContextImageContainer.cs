@@ -51,7 +51,7 @@ namespace DevExpress.XtraEditors.ViewInfo {
 			image = container.image;
 			svgBitmap = container.svgBitmap;
 			svgImageSize = container.svgImageSize;
-			animationInfo = container.animationInfo;
+			if(assignAnimation) animationInfo = container.animationInfo;
 		}
 		public Image GetImage(ISkinProvider provider, ObjectState state, float? scaleFactor) { 
 			// A skin palette is looked up only for SVG, because raster images ignore it.
