@@ -24,8 +24,9 @@ namespace DevExpress.XtraEditors {
             get { return messageBoxIcon; }
             set {
                 messageBoxIcon = value;
-                // The icon bitmap is rebuilt on each set; the previous bitmap is replaced without
-                // being disposed here, only the last one is released on disposal.
+                // The icon bitmap is rebuilt on each set; the previous bitmap is disposed before
+                // being replaced, and the last one is released on disposal.
+                DisposeHelper.Dispose(ref imageMessageBoxIcon);
                 imageMessageBoxIcon = XtraMessageHelper.MessageBoxIconToIcon(messageBoxIcon)?.ToBitmap();
             }
         }
@@ -73,6 +74,7 @@ namespace DevExpress.XtraEditors {
             get { return icon; }
             set {
                 icon = value;
+                DisposeHelper.Dispose(ref imageIcon);
                 imageIcon = icon?.ToBitmap();
             }
         }
