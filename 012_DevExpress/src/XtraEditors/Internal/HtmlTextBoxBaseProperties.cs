@@ -632,8 +632,7 @@ namespace DevExpress.XtraEditors.Internal {
 					}
 				}
 				public override bool GetRightToLeft() {
-					// This throws if the properties have no owner editor.
-					return properties.OwnerEdit.IsRightToLeft();
+					return properties.OwnerEdit != null && properties.OwnerEdit.IsRightToLeft();
 				}
 			}
 #endregion
