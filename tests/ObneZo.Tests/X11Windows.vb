@@ -144,6 +144,16 @@ Friend Module X11Windows
                                      End Sub) > 0
     End Function
 
+    ''' <summary>Sends the pointer events of button 1 (MotionNotify 6, ButtonPress 4, ButtonRelease 5) to the window, at
+    ''' its point (x, y).</summary>
+    Private Sub SendPointerEvents(d As IntPtr, target As IntPtr, x As Integer, y As Integer, ParamArray types As Integer())
+        For Each type In types
+            Dim ev As New XInputEvent With {.type = type, .send_event = 1, .display = d, .window = target, .root = XDefaultRootWindow(d),
+                .x = x, .y = y, .state = If(type = 5, &H100, 0), .code = If(type = 6, 0, 1), .same_screen = 1}
+            XSendEvent(d, target, True, New IntPtr(If(type = 6, 64, If(type = 4, 4, 8))), ev)
+        Next
+    End Sub
+
     ''' <summary>Clicks the control whose text is controlText in the top-level window whose title starts with titleStart
     ''' (button 1 pressed and released in its client area); whether there was one.</summary>
     Friend Function Click(titleStart As String, controlText As String) As Boolean
@@ -162,11 +172,7 @@ Friend Module X11Windows
                                   If target = IntPtr.Zero OrElse clicked Then Return
                                   Dim client = Children(d, target) ' a control's client area is the window in its frame
                                   If client.Count > 0 Then target = client(0)
-                                  For Each type In {4, 5} ' ButtonPress, ButtonRelease
-                                      Dim ev As New XInputEvent With {.type = type, .send_event = 1, .display = d, .window = target, .root = XDefaultRootWindow(d),
-                                          .x = 5, .y = 5, .state = If(type = 5, &H100, 0), .code = 1, .same_screen = 1}
-                                      XSendEvent(d, target, True, New IntPtr(If(type = 4, 4, 8)), ev)
-                                  Next
+                                  SendPointerEvents(d, target, 5, 5, 4, 5) ' ButtonPress, ButtonRelease
                                   clicked = True
                               End Sub)
         Return clicked
@@ -194,11 +200,7 @@ Friend Module X11Windows
                                          Finally
                                              Marshal.FreeHGlobal(attributes)
                                          End Try
-                                         For Each type In {6, 4, 5} ' MotionNotify (the pointer comes over it), ButtonPress, ButtonRelease
-                                             Dim ev As New XInputEvent With {.type = type, .send_event = 1, .display = d, .window = target, .root = XDefaultRootWindow(d),
-                                                 .x = px, .y = py, .state = If(type = 5, &H100, 0), .code = If(type = 6, 0, 1), .same_screen = 1}
-                                             XSendEvent(d, target, True, New IntPtr(If(type = 6, 64, If(type = 4, 4, 8))), ev)
-                                         Next
+                                         SendPointerEvents(d, target, px, py, 6, 4, 5) ' MotionNotify (the pointer comes over it), ButtonPress, ButtonRelease
                                      End Sub) > 0
     End Function
 End Module

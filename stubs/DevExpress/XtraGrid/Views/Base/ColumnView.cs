@@ -94,10 +94,7 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             findList = null; LayoutChanged(); RowCountChanged?.Invoke(this, EventArgs.Empty);
             if (ReferenceEquals(focusedBefore, GetFocusedRow())) return;
-            int h = FocusedRowHandle;
-            FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(h, h));
-            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(h, GetRow(h)));
-            OnFocusedRowSelection();
+            RaiseFocusedRowChanged(FocusedRowHandle, FocusedRowHandle);
         }
         public new int RowCount { get { var l = DataList; return l == null ? 0 : l.Count; } }
         public int DataRowCount { get { return RowCount; } }
@@ -281,10 +278,7 @@ namespace DevExpress.XtraGrid.Views.Base
             bool arrived = RowCount > 0 && !hadRows;
             hadRows = RowCount > 0;
             if (!arrived) return;
-            int h = FocusedRowHandle;
-            FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(DevExpress.XtraGrid.GridControl.InvalidRowHandle, h));
-            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(h, GetRow(h)));
-            OnFocusedRowSelection();
+            RaiseFocusedRowChanged(DevExpress.XtraGrid.GridControl.InvalidRowHandle, FocusedRowHandle);
         }
         public event ValidateRowEventHandler ValidateRow;
         bool validatingRow;
@@ -330,10 +324,15 @@ namespace DevExpress.XtraGrid.Views.Base
                 int prev = focusedRowHandle;
                 focusedRowHandle = value;
                 if (GridControl != null) GridControl.FocusRow(value);
-                if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, value));
-                FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(value, GetRow(value)));
-                OnFocusedRowSelection();
+                RaiseFocusedRowChanged(prev, value);
             }
+        }
+        /// <summary>The focus moved from prev to h: FocusedRowChanged, FocusedRowObjectChanged and the selection that follows the focus.</summary>
+        void RaiseFocusedRowChanged(int prev, int h)
+        {
+            FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, h));
+            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(h, GetRow(h)));
+            OnFocusedRowSelection();
         }
         /// <summary>The focus moved; where the focused row is the selection (GridView without multi-select), the selection changed.</summary>
         protected virtual void OnFocusedRowSelection() { }
@@ -343,9 +342,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (focusedRowHandle == DevExpress.XtraGrid.GridControl.InvalidRowHandle) return;
             int prev = focusedRowHandle;
             focusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle;
-            if (FocusedRowChanged != null) FocusedRowChanged(this, new FocusedRowChangedEventArgs(prev, focusedRowHandle));
-            FocusedRowObjectChanged?.Invoke(this, new FocusedRowObjectChangedEventArgs(focusedRowHandle, null));
-            OnFocusedRowSelection();
+            RaiseFocusedRowChanged(prev, focusedRowHandle);
         }
         public event FocusedRowObjectChangedEventHandler FocusedRowObjectChanged;
         public event DevExpress.Data.SelectionChangedEventHandler SelectionChanged;
