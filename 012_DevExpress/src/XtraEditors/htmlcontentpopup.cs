@@ -539,8 +539,8 @@ namespace DevExpress.XtraEditors {
 		}
 		#endregion
 		void OnHtmlTemplateChanged() {
-			OnPropertiesChanged();
 			Window?.ViewInfo?.OnTemplateChanged();
+			OnPropertiesChanged();
 		}
 		protected virtual void OnPropertiesChanged() {
 			FireChanging();
@@ -1563,7 +1563,7 @@ namespace DevExpress.XtraEditors {
 						}
 					}
 				}
-				catch { }
+				catch { throw; }
 			}
 		}
 		#endregion WindowShowDialogHelper
