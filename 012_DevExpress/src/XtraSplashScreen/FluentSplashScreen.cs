@@ -336,7 +336,7 @@ namespace DevExpress.XtraSplashScreen {
 		/// The options opacity and the acrylic colour's alpha are added together. For example, the
 		/// default Opacity of 50 with an acrylic alpha of 100 gives 150.
 		/// </summary>
-		int IDirectCompositionLayerAlphaProvider.LayerAlpha { get { return Options.Opacity + DCompositionSettings.AcrylicColor.A; } }
+		int IDirectCompositionLayerAlphaProvider.LayerAlpha { get { return Math.Min(255, Options.Opacity + DCompositionSettings.AcrylicColor.A); } }
 		#endregion
 		Color ISupportDirectComposition.GetSkinBackColor() {
 			return GetSkinBackColor();
