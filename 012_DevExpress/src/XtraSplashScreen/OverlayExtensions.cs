@@ -22,7 +22,7 @@ namespace DevExpress.XtraSplashScreen
             return Ticks == other.Ticks && Duration == other.Duration;
         }
         public override bool Equals(object obj) {
-            return Equals((ImageRotationParams)obj);
+            return obj is ImageRotationParams other && Equals(other);
         }
         /// <summary>
         /// A constant hash keeps equal values hashing alike; all instances share one bucket.
@@ -51,7 +51,7 @@ namespace DevExpress.XtraSplashScreen
                    Indent == other.Indent;
         }
         public override bool Equals(object obj) {
-            return Equals((LineAnimationParams)obj);
+            return obj is LineAnimationParams other && Equals(other);
         }
         public override int GetHashCode() {
             return 0;
