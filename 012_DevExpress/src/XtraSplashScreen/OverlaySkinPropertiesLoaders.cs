@@ -32,8 +32,9 @@ namespace DevExpress.XtraSplashScreen {
         }
         protected override Image LoadCore(Size sz) {
             // A fresh resource stream is opened on each load at the requested size.
-            Stream str = Assembly.GetExecutingAssembly().GetManifestResourceStream("DevExpress.XtraEditors.SplashScreen.Loading.svg");
-            return SvgBitmap.FromStream(str).Render(sz, new OverlayLoadingColorPalette(this.foreColor), DefaultBoolean.Default, DefaultBoolean.Default);
+            using(Stream str = Assembly.GetExecutingAssembly().GetManifestResourceStream("DevExpress.XtraEditors.SplashScreen.Loading.svg")) {
+                return SvgBitmap.FromStream(str).Render(sz, new OverlayLoadingColorPalette(this.foreColor), DefaultBoolean.Default, DefaultBoolean.Default);
+            }
         }
     }
 }
