@@ -160,14 +160,18 @@ namespace DevExpress.XtraSplashScreen {
 
 		/// <summary>
 		/// Background-thread body. Closing before the startup delay ends skips the window entirely,
-		/// yet the owner events are still unsubscribed. Otherwise, after Show returns, the finally
-		/// block always unsubscribes, restores focus when input was disabled, and posts the
-		/// close-up action, even when a suppressed exception returns early.
+		/// yet the owner events are still unsubscribed, focus is restored when input was disabled,
+		/// and the close-up action is posted. Otherwise, after Show returns, the finally block does
+		/// the same, even when a suppressed exception returns early.
 		/// </summary>
 		protected virtual void DoShow() {
 			ApplyStartupDelayIfSpecified();
 			if (ExecutionContext.IsCancellationRequested) {
 				UnsubscribeOwnerEvents();
+				if (ShouldCaptureFocus())
+					RestoreFocus();
+				ExecutionContext.Release(GetReleaseAction(closeUpAction));
+				this.closeUpAction = null;
 				return;
 			}
 
