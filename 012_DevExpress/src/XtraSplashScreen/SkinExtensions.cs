@@ -60,7 +60,7 @@ namespace DevExpress.XtraSplashScreen
             var bounds = @this.Bounds;
             // A control whose bounds end exactly at the origin, at X equal to minus its width or Y
             // equal to minus its height, counts as hidden even when Visible is true.
-            return bounds.X != -bounds.Width || bounds.Y != -bounds.Height;
+            return bounds.X != -bounds.Width && bounds.Y != -bounds.Height;
         }
         /// <summary>
         /// A control's own look and feel is used only when it opts out of the default; otherwise
