@@ -26,13 +26,13 @@ namespace DevExpress.XtraSplashScreen {
 			Title = (assembly.GetCustomAttribute(typeof(AssemblyTitleAttribute)) as AssemblyTitleAttribute)?.Title;
 			Company = (assembly.GetCustomAttribute(typeof(AssemblyCompanyAttribute)) as AssemblyCompanyAttribute)?.Company;
 			Copyright = (assembly.GetCustomAttribute(typeof(AssemblyCopyrightAttribute)) as AssemblyCopyrightAttribute)?.Copyright;
-      string versionString = (assembly.GetCustomAttribute(typeof(AssemblyVersionAttribute)) as AssemblyVersionAttribute)?.Version;
-      // The file version is read only when no AssemblyVersionAttribute value is found.
+      string versionString = assembly.GetName().Version?.ToString();
+      // The file version is read only when no assembly version value is found.
       if(string.IsNullOrEmpty(versionString)) {
         versionString = (assembly.GetCustomAttribute(typeof(AssemblyFileVersionAttribute)) as AssemblyFileVersionAttribute)?.Version;
       }
       if(!string.IsNullOrEmpty(versionString) && System.Version.TryParse(versionString, out ApplicationVersion))
-				Version = Localizer.Active.GetLocalizedString(StringId.Version) + " " + ApplicationVersion.ToString(3);
+				Version = Localizer.Active.GetLocalizedString(StringId.Version) + " " + ApplicationVersion.ToString(ApplicationVersion.Build < 0 ? 2 : 3);
 			AllRightsReserved = Localizer.Active.GetLocalizedString(StringId.AllRightsReserved);
 		}
 	}
