@@ -24,7 +24,7 @@ namespace DevExpress.XtraTab.Drawing {
 					e.Bounds.Right + (r.Bottom - e.Bounds.Bottom), e.Bounds.Bottom + (r.Left - e.Bounds.Left));
 					break;
 			}
-			return r;
+			return res;
 		}
 		public override Rectangle CalcBoundsByClientRectangle(ObjectInfoArgs e, Rectangle client) {
 			return SkinElementPainter.Default.CalcBoundsByClientRectangle(e, client);
@@ -67,7 +67,7 @@ namespace DevExpress.XtraTab.Drawing {
 			}
 			Bitmap buffer = BitmapRotate.CreateBufferBitmap(tabSize, true);
 			if(isCorrectHorzByRTL) {
-				e.Bounds = new Rectangle(GetPageHeightIncrement(info), 0, tabSize.Width - ScaleHorizontal(info, 2), tabSize.Height + GetPageHeightIncrement(info));
+				e.Bounds = new Rectangle(ScaleHorizontal(info, 1), 0, tabSize.Width - ScaleHorizontal(info, 2), tabSize.Height + GetPageHeightIncrement(info));
 			}
 			else {
 				// Height grows by GetPageHeightIncrement (normally one scaled pixel), so the
