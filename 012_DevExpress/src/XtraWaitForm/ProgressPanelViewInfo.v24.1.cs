@@ -139,7 +139,7 @@ namespace DevExpress.XtraWaitForm {
         }
         protected internal virtual Point GetCaptionCorner(Graphics g) {
             if(!ShouldDrawDescription)
-                return new Point(GetTextOffsetX(), ContentRect.Height / 2 - GetCaptionSize().Height / 2);
+                return new Point(GetTextOffsetX(), ContentRect.Height / 2 - GetCaptionSize().Height / 2 + ContentRect.Top);
             // Caption and description are centered as one block. With content height 100, caption
             // 16, description 14 and distance 4, the block is 34 and top = Top + (66 / 2 - 1) =
             // Top + 32. A taller block is clamped to Top.
@@ -148,7 +148,7 @@ namespace DevExpress.XtraWaitForm {
         }
         protected virtual Point GetDescriptionCorner(Graphics g) {
             if(!ShouldDrawCaption)
-                return new Point(GetTextOffsetX(), ContentRect.Height / 2 - GetDescriptionSize().Height / 2);
+                return new Point(GetTextOffsetX(), ContentRect.Height / 2 - GetDescriptionSize().Height / 2 + ContentRect.Top);
             Point captionCorner = GetCaptionCorner(g);
             return new Point(GetTextOffsetX(), captionCorner.Y +
                 GetCaptionSize().Height + CaptionToDescriptionDistance);
