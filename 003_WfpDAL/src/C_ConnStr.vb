@@ -174,7 +174,7 @@ Public Class C_ConnStr
         Dim myEntryAssemblyAttribute = lstSelect.@name
 
         If myEntryAssemblyAttribute Is Nothing Then
-            Dim dataElement As XElement = (From configuration In xml.Elements("configuration").Elements("connectionStrings")).ElementAtOrDefault(_ConnectionIndex)
+            Dim dataElement As XElement = (From configuration In xml.Elements("configuration").Elements("connectionStrings")).ElementAtOrDefault(0)
             Dim sectionDefaultSetting As XElement = New XElement("add")
 
             sectionDefaultSetting.Add(New XAttribute("name", "ConnectionMSSQL"))
@@ -183,6 +183,8 @@ Public Class C_ConnStr
 
             dataElement.Add(sectionDefaultSetting)
             xml.Save(_IniFilePath)
+            ' The new entry is the only one, so it is the one selected.
+            _ConnectionIndex = 0
         End If
 
         If pCrypt Then
@@ -259,7 +261,7 @@ Public Class C_ConnStr
         For i As Integer = 0 To UBound(arr)
             If InStr(arr(i).ToUpper, "Initial Catalog".ToUpper) Then
                 strReturnValue = arr(i)
-                strReturnValue = Replace(strReturnValue, "Initial Catalog", "")
+                strReturnValue = Replace(strReturnValue, "Initial Catalog", "", , , CompareMethod.Text)
                 strReturnValue = Replace(strReturnValue, "=", "")
             End If
         Next
@@ -335,7 +337,7 @@ Public Class C_ConnStr
             ' The last segment containing Password wins. A matching segment without "=" makes the
             ' index (1) throw.
             If arrConnStr(i).Contains("Password") Then
-                strPassword = Split(arrConnStr(i), "=")(1)
+                strPassword = Split(arrConnStr(i), "=", 2)(1)
             End If
         Next
         Return strPassword
@@ -370,14 +372,13 @@ Public Class C_ConnStr
                 Return pConnectionString
             End If
         Else
-            ' Segments without "=" are dropped, and Integrated Security is always rewritten as
-            ' True.
+            ' Segments without "=" are dropped, and Integrated Security is kept as given.
             Dim arr() As String = strOrig.Split(";")
 
             For i = 0 To arr.Count - 1
                 If InStr(arr(i), "=") Then
                     If Left(arr(i), InStr(arr(i), "=") - 1).Trim.ToUpper = "Integrated Security".ToUpper Then
-                        strNew = strNew & IIf(strNew = "", "", ";") & "Integrated Security=True"
+                        strNew = strNew & IIf(strNew = "", "", ";") & arr(i)
                     Else
                         If arr(i).ToUpper.StartsWith("Application Name".ToUpper) Then
                             ' With False, the Application Name segment is left out entirely.
