@@ -181,7 +181,7 @@ Public Class C_Data
     Public Shared Function ParBindInt32(pNameOfPar As String, pIdObject As Object) As SqlParameter
 
         Dim myIdInt32 As Integer? = parInt(pIdObject)
-        Dim Id As New SqlParameter(pNameOfPar, SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, pNameOfPar, DataRowVersion.Current, myIdInt32)
+        Dim Id As New SqlParameter(pNameOfPar, SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, pNameOfPar, DataRowVersion.Current, If(myIdInt32.HasValue, CObj(myIdInt32.Value), DBNull.Value))
 
         Return Id
 
@@ -284,7 +284,7 @@ Public Class C_Data
     End Function
     Public Shared Function ParBindDateTime(pNameOfPar As String, pValueDateTime As DateTime?) As SqlParameter
         ' SQL DateTime starts at 1753-01-01. Earlier values fail when the command runs.
-        Dim varDateTime As New SqlParameter(pNameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, pNameOfPar, DataRowVersion.Current, If(pValueDateTime = Nothing, DBNull.Value, pValueDateTime))
+        Dim varDateTime As New SqlParameter(pNameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, pNameOfPar, DataRowVersion.Current, If(pValueDateTime Is Nothing, DBNull.Value, pValueDateTime))
         Return varDateTime
     End Function
 #End Region
@@ -394,7 +394,7 @@ Public Class C_Data
     Private Shared Function DataSet(pCommandType As CommandType, pActionSQL As String, pSqlPar() As SqlParameter) As DataSet
         Dim ds As New DataSet
 
-        If _ConnectionString = "" Then Return ds
+        If _ConnectionString = "" OrElse _mySqlConnection Is Nothing Then Return ds
 
         Dim cmd As SqlCommand = _mySqlConnection.CreateCommand
         cmd.CommandText = pActionSQL
@@ -443,9 +443,9 @@ Public Class C_Data
             For Each item As SqlParameter In pSqlParameter
 
                 If item.Value IsNot Nothing Then
-                    If TypeOf item.Value Is Int32 Then
+                    If TypeOf item.Value Is Int32 AndAlso item.DbType <> DbType.Boolean Then
                         ' The caller's parameter objects are changed in place: Int32 0 becomes
-                        ' NULL, and "" or "NULL" becomes NULL.
+                        ' NULL except for Boolean parameters, and "" or "NULL" becomes NULL.
                         item.Value = IIf(item.Value = 0, DBNull.Value, item.Value)
                     ElseIf TypeOf item.Value Is String Then
                         item.Value = IIf(item.Value = "NULL" Or item.Value = "", DBNull.Value, item.Value)
@@ -475,9 +475,9 @@ Public Class C_Data
         Try
             Dim cmd As SqlCommand = New SqlCommand(pActionSQL, _mySqlConnection)
             cmd.CommandTimeout = SQLCommandTimeOut
-            ' " FROM " is matched with case and spaces. "SELECT 1" has no FROM and is therefore
-            ' run as a stored procedure name.
-            If InStr(pActionSQL, " FROM ") = 0 And
+            ' " FROM " is matched in any case, with its spaces. "SELECT 1" has no FROM and is
+            ' therefore run as a stored procedure name.
+            If InStr(pActionSQL.ToUpper, " FROM ") = 0 And
                     Left(pActionSQL.ToUpper.Trim, 7) <> "UPDATE " And
                     Left(pActionSQL.ToUpper.Trim, 7) <> "INSERT " And
                     Left(pActionSQL.ToUpper.Trim, 7) <> "DELETE " Then
@@ -548,8 +548,7 @@ Public Class C_Data
         Dim myByteAry As Byte() = Nothing
         Dim cmd As SqlCommand = New SqlCommand(pStrSQL, _mySqlConnection)
         cmd.CommandTimeout = SQLCommandTimeOut
-        ' This command is never enlisted in the transaction, so with a transaction open,
-        ' ExecuteReader throws.
+        If TransactionIsActive Then cmd.Transaction = _mySqlTransaction
         Using reader As SqlDataReader = cmd.ExecuteReader()
             ' Only the first column of the first row is read. With no rows, Nothing is returned.
             reader.Read()
