@@ -291,7 +291,7 @@ Public Class C_BEVGeoData
         ' --------------------------------------------------------------------------------------
         ' die Geometrie auslesen aus dem DotSpatial-Objekt
         ' --------------------------------------------------------------------------------------
-        Dim _shapeGeo As Shapefile = Shapefile.OpenFile(pathDkmGSTSHP)
+        Using _shapeGeo As Shapefile = Shapefile.OpenFile(pathDkmGSTSHP)
 
         Dim _oC_GeoData As C_GeoData = New C_GeoData(SRID)
         ' One source EPSG is taken from the projection name and used for every feature in the
@@ -355,6 +355,7 @@ Public Class C_BEVGeoData
             Next
 
         Next
+        End Using
         ' The previous GeoDataList is replaced, not extended.
         Me._lObject = _bev
 
