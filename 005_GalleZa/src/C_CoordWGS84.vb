@@ -23,10 +23,15 @@ Public Class C_CoordWGS84
             ' No decimal degree value exceeds 1000, so larger values are read as packed DDMMSS,
             ' split by position in the normalized text: "483015.5" gives 48°, 30' and 15.5".
             If hasLatDegr Or Math.Abs(_lat) > 1000 Then
-                _lat = C_GeoComm.DegreesMinutesSecondsToDecimal(Mid(_Latitude, 1, 2), Mid(_Latitude, 3, 2), Mid(_Latitude, 5))
+                Dim latText As String = _Latitude.TrimStart("-"c)
+                _lat = C_GeoComm.DegreesMinutesSecondsToDecimal(Mid(latText, 1, 2), Mid(latText, 3, 2), Mid(latText, 5))
+                If _Latitude.StartsWith("-") Then _lat = -_lat
             End If
             If hasLonDegr Or Math.Abs(_lon) > 1000 Then
-                _lon = C_GeoComm.DegreesMinutesSecondsToDecimal(Mid(_Longitude, 1, 2), Mid(_Longitude, 3, 2), Mid(_Longitude, 5))
+                Dim lonText As String = _Longitude.TrimStart("-"c)
+                Dim lonDegLen As Integer = If(Math.Abs(_lon) >= 1000000, 3, 2)
+                _lon = C_GeoComm.DegreesMinutesSecondsToDecimal(Mid(lonText, 1, lonDegLen), Mid(lonText, lonDegLen + 1, 2), Mid(lonText, lonDegLen + 3))
+                If _Longitude.StartsWith("-") Then _lon = -_lon
             End If
         Catch ex As Exception
             ' Any parse or conversion failure leaves 0,0 with IsValid False. Since 0,0 is a real
