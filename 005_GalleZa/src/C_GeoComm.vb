@@ -35,8 +35,8 @@ Public Class C_GeoComm
             Dim degrees As Double = Double.Parse(match.Groups("Deg1").Value, System.Globalization.CultureInfo.InvariantCulture)
             Dim decimal1 As Double = 0
 
-            If Double.TryParse(match.Groups("Min1").Value, decimal1) = True Then degrees += decimal1 / 60
-            If Double.TryParse(match.Groups("Sec1").Value, decimal1) = True Then degrees += decimal1 / 3600
+            If Double.TryParse(match.Groups("Min1").Value, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, decimal1) = True Then degrees += decimal1 / 60
+            If Double.TryParse(match.Groups("Sec1").Value, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, decimal1) = True Then degrees += decimal1 / 3600
 
             Dim dirNegative = If(Regex.IsMatch(match.Groups("Dir1").Value, "[SsWw]") = True, -1, 1)
 
@@ -91,7 +91,7 @@ Public Class C_GeoComm
             Else
                 ' A degree sign without a minute mark returns decimal degrees, not the compact
                 ' form.
-                NormalizeCoordinate = ConvertDMSToDecimal(degr.Trim & " " & Mid(v, degr.Trim.Length + 2))
+                NormalizeCoordinate = ConvertDMSToDecimal(degr.Trim & " " & Mid(v, InStr(v, "°") + 1).Trim)
                 Exit Function
             End If
 
@@ -378,11 +378,17 @@ Public Class C_GeoComm
         If Value <> 0 Then
             Dim Absolute As Decimal = Math.Abs(Value)
             Dim Decimals As Decimal = (Absolute - Math.Truncate(Absolute)) * 60
+            Dim Whole As Decimal = Math.Truncate(Absolute)
+
+            If Math.Round(Decimals, DecimalPlaces, MidpointRounding.AwayFromZero) >= 60 Then
+                Whole += 1
+                Decimals = 0
+            End If
 
             If CutZeros = True Then
-                Return Format(Math.Truncate(Absolute), "00") & "°" & RemoveZero(Format(Decimals, "00" & IIf(DecimalPlaces = 0, "", "." + StrDup(DecimalPlaces, "0"))).Replace(",", ".")) & "’"
+                Return Format(Whole, "00") & "°" & RemoveZero(Format(Decimals, "00" & IIf(DecimalPlaces = 0, "", "." + StrDup(DecimalPlaces, "0"))).Replace(",", ".")) & "’"
             Else
-                Return Format(Math.Truncate(Absolute), "00") & "°" & Format(Decimals, "00" & IIf(DecimalPlaces = 0, "", "." + StrDup(DecimalPlaces, "0"))).Replace(",", ".") & "’"
+                Return Format(Whole, "00") & "°" & Format(Decimals, "00" & IIf(DecimalPlaces = 0, "", "." + StrDup(DecimalPlaces, "0"))).Replace(",", ".") & "’"
             End If
         Else
             Return ""
@@ -428,6 +434,7 @@ Public Class C_GeoComm
     ''' becomes "05".
     ''' </summary>
     Private Shared Function RemoveZero(Value As String) As String
+        If InStr(Value, ".") = 0 Then Return Value
         While Value.Length > 0
             If Mid(Value, Value.Length) = "." Then
                 Value = Mid(Value, 1, Value.Length - 1)
