@@ -48,8 +48,8 @@ Partial Public Class C_GeoData
     Public Function GetSQL_Geometry_Polygon(lPoint As List(Of GeoPoint)) As String
         Dim strSQL As String = "NULL"
         Dim geolPoint As List(Of GeoPoint) = ConvertToStandardSrid(lPoint)
-        ' A two-point list yields the literal NULL so the result can be spliced into SQL as is.
-        If geolPoint.Count = 2 Then
+        ' A list of two points or fewer yields the literal NULL so the result can be spliced into SQL as is.
+        If geolPoint.Count <= 2 Then
             Return strSQL
         End If
         If geolPoint(0).Point_X <> geolPoint(geolPoint.Count - 1).Point_X Or geolPoint(0).Point_Y <> geolPoint(geolPoint.Count - 1).Point_Y Then
@@ -69,7 +69,7 @@ Partial Public Class C_GeoData
     Public Function Get_WKTGeometry_Polygon(lPoint As List(Of GeoPoint)) As String
         Dim strSQL As String = ""
         Dim geolPoint As List(Of GeoPoint) = ConvertToStandardSrid(lPoint)
-        If geolPoint.Count = 2 Then
+        If geolPoint.Count <= 2 Then
             Return strSQL
         End If
         If geolPoint(0).Point_X <> geolPoint(geolPoint.Count - 1).Point_X Or geolPoint(0).Point_Y <> geolPoint(geolPoint.Count - 1).Point_Y Then
@@ -86,7 +86,7 @@ Partial Public Class C_GeoData
     Public Function GetSQL_Geometry_Polygon(lPoint As List(Of GeoPoint), srid As Integer) As String
         Dim strSQL As String = "NULL"
         Dim geolPoint As List(Of GeoPoint) = ConvertToStandardSrid(lPoint, srid)
-        If geolPoint.Count = 2 Then
+        If geolPoint.Count <= 2 Then
             Return strSQL
         End If
         If geolPoint(0).Point_X <> geolPoint(geolPoint.Count - 1).Point_X Or geolPoint(0).Point_Y <> geolPoint(geolPoint.Count - 1).Point_Y Then
@@ -107,7 +107,7 @@ Partial Public Class C_GeoData
     Public Function GetSQL_Geometry_Polygon(lPoint As List(Of GeoPoint), sourceProjection As ProjectionInfo) As String
         Dim strSQL As String = "NULL"
         Dim geolPoint As List(Of GeoPoint) = ConvertToStandardSrid(lPoint, sourceProjection)
-        If geolPoint.Count = 2 Then
+        If geolPoint.Count <= 2 Then
             Return strSQL
         End If
         strSQL = "geometry::STGeomFromText('POLYGON(("
@@ -274,8 +274,9 @@ Partial Public Class C_GeoData
         Dim lResult As New List(Of GeoPoint)
         ' When the source already matches the target, the points are copied and Z is kept.
         If sourceSrid = Standard_EPSG Then
+            Dim lWgs84 As List(Of GeoPoint) = ConvertToWGS84(lGeoCoord, sourceSrid)
             For i As Integer = 0 To lGeoCoord.Count - 1
-                lResult.Add(New GeoPoint(lGeoCoord(i).Point_Y, lGeoCoord(i).Point_X, lGeoCoord(i).Point_Z, sourceSrid) With {.Wgs84_Latit = lGeoCoord(i).Point_Y, .Wgs84_Longit = lGeoCoord(i).Point_X})
+                lResult.Add(New GeoPoint(lGeoCoord(i).Point_Y, lGeoCoord(i).Point_X, lGeoCoord(i).Point_Z, sourceSrid) With {.Wgs84_Latit = lWgs84(i).Wgs84_Latit, .Wgs84_Longit = lWgs84(i).Wgs84_Longit})
             Next
             Return lResult
         End If
@@ -348,7 +349,7 @@ Partial Public Class C_GeoData
             Case "4326"
                 Return KnownCoordinateSystems.Geographic.World.WGS1984
             Case "3857"
-                Return KnownCoordinateSystems.Projected.World.Mercatorworld
+                Return KnownCoordinateSystems.Projected.World.WebMercator
             Case "31468"
                 Return KnownCoordinateSystems.Projected.NationalGrids.DHDN3DegreeGaussZone4
             Case "31467"

@@ -17,6 +17,8 @@ namespace DotSpatial.Projections
             {
                 /// <summary>World Mercator on the WGS84 ellipsoid.</summary>
                 public static ProjectionInfo Mercatorworld => ProjectionInfo.FromProj4String("+proj=merc +lat_ts=0 +lon_0=0 +k=1 +x_0=0 +y_0=0 +datum=WGS84 +units=m +no_defs");
+                /// <summary>Web Mercator (EPSG 3857), the spherical Mercator of web maps.</summary>
+                public static ProjectionInfo WebMercator => ProjectionInfo.FromEpsgCode(3857);
             }
 
             public static class NationalGrids
