@@ -69,6 +69,7 @@ Public Class C_ShapeFile
 
             End If
         Next
+        shp.Dispose()
         If Not _bolIsValid Then
             ' Clone keeps the columns but no rows, so an invalid file returns an empty table.
             dataSHP = dataSHP.Clone
@@ -84,7 +85,7 @@ Public Class C_ShapeFile
         ' Only the first two numbers of each coordinate are kept, so "1.5 2 3" becomes "1.5 2".
         Dim wkt2D As String = wkt3D.Replace(" Z(", "(")
         ' Define the regex pattern to match coordinates with Z values
-        Dim pattern As String = "(\d+\.?\d*)\s+(\d+\.?\d*)\s+[\-\d\.e]+"
+        Dim pattern As String = "(-?\d+\.?\d*)\s+(-?\d+\.?\d*)\s+[\-\d\.e]+"
 
         ' Define the replacement to remove the Z value
         Dim replacement As String = "$1 $2"
