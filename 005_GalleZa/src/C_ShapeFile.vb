@@ -30,6 +30,7 @@ Public Class C_ShapeFile
         Dim listWKT As New List(Of String)
         dataSHP = New DataTable()
         Dim shp As DotSpatial.Data.Shapefile = DotSpatial.Data.Shapefile.OpenFile(ShapeFilePath)
+        Try
         Dim geo_data = New C_GeoData(SRID)
 
         ' Reset so that a repeated call starts out valid.
@@ -74,6 +75,9 @@ Public Class C_ShapeFile
         If Not _bolIsValid Then dataSHP = dataSHP.Clone()
 
         Return dataSHP
+        Finally
+            shp.Dispose()
+        End Try
     End Function
 
     'Convert WKT to 2D.
@@ -81,7 +85,7 @@ Public Class C_ShapeFile
         Dim intBegin As String = wkt3D.Replace(" Z(", "(")
         ' Each coordinate triple keeps its first two numbers, so "POINT Z(1.5 2 3)" becomes
         ' "POINT(1.5 2)".
-        Dim patternLine As String = "(\d+\.?\d*)\s+(\d+\.?\d*)\s+[\-\d\.e]+"
+        Dim patternLine As String = "(-?\d+\.?\d*)\s+(-?\d+\.?\d*)\s+[\-\d\.e]+"
         Dim replacementLine As String = "$1 $2"
         Return Text.RegularExpressions.Regex.Replace(intBegin, patternLine, replacementLine)
     End Function

@@ -1,4 +1,5 @@
 // Stand-in for the DotSpatial library: DotSpatial.Data.FeatureSet (features, attribute table, projection, reprojection).
+using System;
 using System.Collections.Generic;
 using System.Data;
 using DotSpatial.Projections;
@@ -7,11 +8,18 @@ using ProjNet.CoordinateSystems.Transformations;
 
 namespace DotSpatial.Data
 {
-    public class FeatureSet
+    public class FeatureSet : IDisposable
     {
         public List<Feature> Features { get; } = new List<Feature>();
         public DataTable DataTable { get; set; } = new DataTable();
         public ProjectionInfo Projection { get; set; } = new ProjectionInfo();
+
+        /// <summary>Lets go of the features and the attribute table; the file was closed when it was read.</summary>
+        public void Dispose()
+        {
+            Features.Clear();
+            DataTable.Dispose();
+        }
 
         /// <summary>Moves every feature's coordinates from Projection to the target and makes it the Projection.</summary>
         public void Reproject(ProjectionInfo targetProjection)
