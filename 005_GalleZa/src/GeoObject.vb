@@ -75,16 +75,16 @@ Public Class GeoObject
 
                 ' A polygon with more than one element is written with the MULTIPOLYGON
                 ' keyword instead.
-                If GeoTyp = "POLYGON" And sCoord.Count > 1 Then formatSTGeoString = "geometry::STGeomFromText('" & "MULTIPOLYGON (( {0} ))', " & Epsg & ")"
+                If GeoTyp = "POLYGON" And sCoord.Count > 1 Then formatSTGeoString = "geometry::STGeomFromText('" & "MULTIPOLYGON ( {0} )', " & Epsg & ")"
 
                 Dim strCoord As String = ""
                 If sCoord.Count = 1 Then
-                    strCoord = Join(sCoord.ToArray, "")
+                    strCoord = If(GeoTyp = "MULTIPOLYGON", "(" & Join(sCoord.ToArray, "") & ")", Join(sCoord.ToArray, ""))
                 ElseIf sCoord.Count > 1 Then
                     For s As Integer = 0 To sCoord.Count - 1
                         ' Each element is wrapped in its own parentheses: two give "(a), (b)"
-                        ' inside the outer ones.
-                        strCoord = strCoord & IIf(strCoord = "", "", ", ") & "(" & sCoord(s) & ")"
+                        ' inside the outer ones, or "((a)), ((b))" for a polygon.
+                        strCoord = strCoord & IIf(strCoord = "", "", ", ") & If(GeoTyp = "POLYGON", "((" & sCoord(s) & "))", "(" & sCoord(s) & ")")
                     Next
                 Else
                     Return " NULL "
