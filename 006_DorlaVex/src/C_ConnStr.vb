@@ -89,10 +89,10 @@ Public Class C_ConnStr
             strNew = ""
             For i As Integer = 0 To arrConnStr.Length - 1
                 If InStr(arrConnStr(i), "=") Then
-                    ' Any Integrated Security value is written as True. Segments without "=", such
-                    ' as the empty one after a trailing ";", are dropped.
+                    ' Integrated Security is kept as given. Segments without "=", such as the
+                    ' empty one after a trailing ";", are dropped.
                     If Microsoft.VisualBasic.Left(arrConnStr(i), InStr(arrConnStr(i), "=") - 1).Trim.ToUpper = "Integrated Security".ToUpper Then
-                        strNew &= IIf(strNew = "", "", ";") & "Integrated Security=True"
+                        strNew &= IIf(strNew = "", "", ";") & arrConnStr(i)
                     ElseIf arrConnStr(i).ToUpper.StartsWith("Application Name".ToUpper, StringComparison.CurrentCultureIgnoreCase) Then
                         strNew &= IIf(strNew = "", "", ";") & "Application Name=" & _AppName
                     Else
@@ -267,9 +267,10 @@ Public Class C_ConnStr
             Dim newElement As New XElement("add")
             Dim configNode As XElement
 
-            ' Here the connectionStrings element is picked by the selected index, while the load
-            ' methods always use the first one.
-            configNode = xConstr(_selConnectionIndex)
+            ' The entry goes into the first connectionStrings element, as in the load methods, and
+            ' as the only entry it is the one selected.
+            configNode = xConstr(0)
+            _selConnectionIndex = 0
             newElement.Add(New XAttribute("name", "ConnectionMSSQL"))
             newElement.Add(New XAttribute("providerName", "System.Data.SqlClient"))
             newElement.Add(New XAttribute("connectionString", ""))
@@ -352,7 +353,7 @@ Public Class C_ConnStr
         For i As Integer = 0 To UBound(arr)
             If InStr(arr(i).ToUpper, "Initial Catalog".ToUpper) Then
                 strReturnValue = arr(i)
-                strReturnValue = Replace(strReturnValue, "Initial Catalog", "")
+                strReturnValue = Replace(strReturnValue, "Initial Catalog", "", , , CompareMethod.Text)
                 strReturnValue = Replace(strReturnValue, "=", "")
             End If
         Next
@@ -427,7 +428,7 @@ Public Class C_ConnStr
         For i As Integer = 0 To UBound(psw)
             If psw(i).ToUpper.Contains("Password".ToUpper) Then
                 ' When several segments contain Password, the last one wins.
-                strPsw = Strings.Split(psw(i), "=")(1)
+                strPsw = Strings.Split(psw(i), "=", 2)(1)
             End If
         Next
         Return strPsw
@@ -438,8 +439,8 @@ Public Class C_ConnStr
         ConnStr = ""
 
         For i As Integer = 0 To UBound(strConnection)
-            ' This match is case-sensitive, while GetPassword ignores case.
-            If strConnection(i).Contains("Password") Then strConnection(i) = "Password=" & psw
+            ' This match ignores case, like GetPassword.
+            If strConnection(i).ToUpper.Contains("Password".ToUpper) Then strConnection(i) = "Password=" & psw
             ConnStr &= strConnection(i)
             ' A separator is added only between segments, so the segment count stays the same.
             ConnStr &= IIf(i = UBound(strConnection), "", ";")
@@ -476,7 +477,7 @@ Public Class C_ConnStr
             For i As Integer = 0 To arrConStr.Length - 1
                 If InStr(arrConStr(i), "=") Then
                     If Microsoft.VisualBasic.Left(arrConStr(i), InStr(arrConStr(i), "=") - 1).Trim.ToUpper = "Integrated Security".ToUpper Then
-                        strNew &= IIf(strNew = "", "", ";") & "Integrated Security=True"
+                        strNew &= IIf(strNew = "", "", ";") & arrConStr(i)
                     ElseIf arrConStr(i).ToUpper.StartsWith("Application Name".ToUpper, StringComparison.CurrentCultureIgnoreCase) Then
                         If pAddAppName Then
                             strNew &= IIf(strNew = "", "", ";") & "Application Name=" & Replace(Application.ProductName, " ", "") & _userID
@@ -544,7 +545,7 @@ Public Class C_ConnStr
                     UserID = arrConStr(i).Split("=")(1)
                     'Password for SQL-Server login
                 ElseIf arrConStr(i).Contains("Password") AndAlso arrConStr(i).Split("=").Length > 1 Then
-                    Password = arrConStr(i).Split("=")(1)
+                    Password = arrConStr(i).Substring(arrConStr(i).IndexOf("="c) + 1)
                 End If
 
             Next
