@@ -184,7 +184,7 @@ Public Class C_Data
 
     Public Shared Function ParBindInt32(ByVal nameOfPar As String, ByVal ID As Object) As Microsoft.Data.SqlClient.SqlParameter
         Dim val As Int32? = parInt(ID)
-        Return New Microsoft.Data.SqlClient.SqlParameter(nameOfPar, Data.SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, val)
+        Return New Microsoft.Data.SqlClient.SqlParameter(nameOfPar, Data.SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(val.HasValue, CObj(val.Value), DBNull.Value))
     End Function
 
     Public Shared Function ParBindSmallInt32(ByVal nameOfPar As String, ByVal ID As Object) As Microsoft.Data.SqlClient.SqlParameter
@@ -261,7 +261,7 @@ Public Class C_Data
                                            ByVal value As DateTime?
     ) As Microsoft.Data.SqlClient.SqlParameter
         ' DateTime.MinValue stands for "no date" and is sent as DBNull.
-        Return New Microsoft.Data.SqlClient.SqlParameter(nameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value = DateTime.MinValue, DBNull.Value, value))
+        Return New Microsoft.Data.SqlClient.SqlParameter(nameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.GetValueOrDefault() = DateTime.MinValue, DBNull.Value, value))
     End Function
 
 
@@ -276,9 +276,9 @@ Public Class C_Data
     Private Shared Function DataSet(ByVal pCommandType As CommandType, ByVal pActionSQL As String, ByVal pSqlPar() As Microsoft.Data.SqlClient.SqlParameter) As DataSet
         Dim ds As New DataSet
 
-        ' Without a connection string from Instance, an empty DataSet is returned and nothing
-        ' runs.
-        If _strConnectionString = "" Then Return ds
+        ' Without a connection string or connection from Instance, an empty DataSet is returned
+        ' and nothing runs.
+        If _strConnectionString = "" OrElse _myConnection Is Nothing Then Return ds
 
         Dim myCommand As Microsoft.Data.SqlClient.SqlCommand = _myConnection.CreateCommand
         Dim hasTransaction As Boolean = False
@@ -415,10 +415,9 @@ Public Class C_Data
 
             For Each p As Microsoft.Data.SqlClient.SqlParameter In pParameter
                 If p.Value IsNot Nothing Then
-                    If TypeOf p.Value Is Int32 Then
+                    If TypeOf p.Value Is Int32 AndAlso p.DbType <> DbType.Boolean Then
                         ' Int32 zero and the strings "" or "NULL" reach the procedure as DBNull.
-                        ' There is no bit exception here, so a parameter from ParBindBit with
-                        ' False arrives as NULL.
+                        ' Bit parameters from ParBindBit are skipped, so False stays 0.
                         p.Value = IIf(p.Value = 0, DBNull.Value, p.Value)
                     ElseIf TypeOf p.Value Is String Then
                         p.Value = IIf(p.Value = "NULL" Or p.Value = "", DBNull.Value, p.Value)
@@ -458,7 +457,7 @@ Public Class C_Data
             ' Text with no " FROM " that does not start with UPDATE, INSERT or DELETE runs as a
             ' stored procedure name. For example, "Wald_INS" runs as a procedure and "UPDATE T SET
             ' A = 1" runs as text.
-            If InStr(pActionSQL, " FROM ") = 0 And
+            If InStr(pActionSQL.ToUpper, " FROM ") = 0 And
                 Left(pActionSQL.ToUpper.Trim(), 7) <> "UPDATE " And
                 Left(pActionSQL.ToUpper.Trim(), 7) <> "INSERT " And
                 Left(pActionSQL.ToUpper.Trim(), 7) <> "DELETE " Then
@@ -529,14 +528,14 @@ Public Class C_Data
 
     ''' <summary>
     ''' Reads the first column of the first row. No rows or a NULL value give Nothing, and errors
-    ''' during the read are swallowed. No transaction is attached, so call this while none is active
-    ''' on the connection.
+    ''' during the read are swallowed. An active transaction is attached to the command.
     ''' </summary>
     Public Shared Function VarBinaryValue(ByVal pStrSQL As String) As Byte()
         Dim [byVal]() As Byte = Nothing
 
         Dim CB As New Microsoft.Data.SqlClient.SqlCommand(pStrSQL, _myConnection)
         CB.CommandTimeout = SQLCommandTimeOut
+        If TransactionIsActive Then CB.Transaction = _myTransaction
         Using rb As Microsoft.Data.SqlClient.SqlDataReader = CB.ExecuteReader
             rb.Read()
             If rb.HasRows Then
