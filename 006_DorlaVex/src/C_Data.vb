@@ -61,7 +61,8 @@ Partial Public Class C_Data
         Try
             ' This uses a separate connection that is disposed afterwards, so the shared
             ' connection is not touched.
-            Using connection As New SqlConnection(connectionString)
+            Dim builder As New SqlConnectionStringBuilder(connectionString) With {.ConnectTimeout = timeoutSeconds}
+            Using connection As New SqlConnection(builder.ConnectionString)
                 connection.Open()
                 Return (Success:=True, ErrorMessage:="")
             End Using
@@ -208,12 +209,12 @@ Partial Public Class C_Data
     End Function
     Public Shared Function ParBindInt32(nameOfPar As String, ID As Object) As SqlParameter
         Dim iID As Integer? = parInt(ID)
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, iID)
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.Int, 10, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, If(iID.HasValue, CObj(iID.Value), DBNull.Value))
         Return par
     End Function
     Public Shared Function ParBindLong(nameOfPar As String, ID As Object) As SqlParameter
         'workaraund (problem with bigint)
-        Dim iID As Integer? = parLong(ID)
+        Dim iID As Long? = parLong(ID)
         Return New SqlParameter(nameOfPar, SqlDbType.BigInt, 10, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, iID)
     End Function
     Public Shared Function ParBindSmallInt32(nameOfPar As String, ID As Object) As SqlParameter
@@ -282,8 +283,8 @@ Partial Public Class C_Data
         Return par
     End Function
     Public Shared Function ParBindDateTime(nameOfPar As String, value As DateTime?) As SqlParameter
-        ' DateTime.MinValue is treated as "no date" and sent as DBNull.
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, If(DateTime.MinValue = value, DBNull.Value, value))
+        ' Nothing and DateTime.MinValue are treated as "no date" and sent as DBNull.
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.DateTime, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, If(DateTime.MinValue = value.GetValueOrDefault(), DBNull.Value, value))
         Return par
     End Function
 #End Region
@@ -411,10 +412,10 @@ Partial Public Class C_Data
             Cmd.CommandTimeout = SQLCommandTimeOut
             Cmd.CommandType = CommandType.StoredProcedure
             For Each par As SqlParameter In pParameter
-                ' Integer 0, and the strings "" and "NULL", are sent as DBNull. The caller's
-                ' parameter objects are changed in place.
+                ' Integer 0 (but for bit parameters), and the strings "" and "NULL", are sent as
+                ' DBNull. The caller's parameter objects are changed in place.
                 If par.Value IsNot Nothing Then
-                    If TypeOf par.Value Is Integer Then
+                    If TypeOf par.Value Is Integer AndAlso par.DbType <> DbType.Boolean Then
                         par.Value = IIf(par.Value = 0, DBNull.Value, par.Value)
                     ElseIf TypeOf par.Value Is String Then
                         par.Value = IIf(par.Value = "NULL" Or par.Value = "", DBNull.Value, par.Value)
@@ -444,7 +445,7 @@ Partial Public Class C_Data
                     .CommandTimeout = SQLCommandTimeOut}
                 ' A statement containing " FROM ", or starting with UPDATE, INSERT or DELETE, is
                 ' run as text. Anything else is run as a stored procedure name.
-                If InStr(pActionSQL, " FROM ") <> 0 Or Left(pActionSQL.ToUpper.Trim, 7) = "UPDATE " Or Left(pActionSQL.ToUpper.Trim, 7) = "INSERT " Or Left(pActionSQL.ToUpper.Trim, 7) = "DELETE " Then
+                If InStr(pActionSQL.ToUpper, " FROM ") <> 0 Or Left(pActionSQL.ToUpper.Trim, 7) = "UPDATE " Or Left(pActionSQL.ToUpper.Trim, 7) = "INSERT " Or Left(pActionSQL.ToUpper.Trim, 7) = "DELETE " Then
                     Cmd.CommandType = CommandType.Text
                 Else
                     Cmd.CommandType = CommandType.StoredProcedure
@@ -512,6 +513,7 @@ Partial Public Class C_Data
         Dim b As Byte() = Nothing
         Dim Cmd As New SqlCommand(pStrSQL, _myConnection)
         Cmd.CommandTimeout = SQLCommandTimeOut
+        If TransactionIsActive Then Cmd.Transaction = _myTransaction
         Using dr As SqlDataReader = Cmd.ExecuteReader
             dr.Read()
             ' With no row the result stays Nothing. Only the first column of the first row is
