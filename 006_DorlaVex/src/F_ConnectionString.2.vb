@@ -110,11 +110,11 @@ Public Class F_ConnectionString
 
         ' Example: "Data Source=srv;Initial Catalog=db;Integrated
         ' Security=True;MultipleActiveResultSets=true;Encrypt=false".
-        Dim strSql As String = "Data Source=" & teServer.Text & ";" &
-                                "Initial Catalog=" & teDB.Text &
+        Dim strSql As String = Kv("Data Source", teServer.Text) & ";" &
+                                Kv("Initial Catalog", teDB.Text) &
                                  IIf(rbAuthWindows.Checked, ";Integrated Security=True", ";" &
-                                "User ID=" & teUser.Text & ";" &
-                                "Password=" & tePassword.Text) &
+                                Kv("User ID", teUser.Text) & ";" &
+                                Kv("Password", tePassword.Text)) &
                                  If(ceMARS.Checked, ";MultipleActiveResultSets=true", "") & ";Encrypt=false"
 
         C_Data.CloseConnection()
@@ -137,6 +137,14 @@ Public Class F_ConnectionString
 
         test = bolTest
 
+    End Function
+
+    Private Shared Function Kv(ByVal key As String, ByVal value As String) As String
+        ' Only a value that holds the separator ";" is quoted; any other is written as typed.
+        If Not value.Contains(";") Then Return key & "=" & value
+        Dim sb As New System.Text.StringBuilder()
+        System.Data.Common.DbConnectionStringBuilder.AppendKeyValuePair(sb, key, value)
+        Return sb.ToString()
     End Function
 
 End Class
