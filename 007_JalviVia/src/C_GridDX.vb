@@ -202,7 +202,7 @@ Public Class C_GridDX
         riDateEdit.Buttons.RemoveAt(0)
         riDateEdit.Mask.MaskType = XtraEditors.Mask.MaskType.DateTime
         riDateEdit.Mask.EditMask = "dd.MM.yyyy HH:mm:ss"
-        riDateEdit.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        riDateEdit.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         riDateEdit.DisplayFormat.FormatString = "dd.MM.yyyy HH:mm:ss"
         riDateEdit.AllowMouseWheel = False
         riDateEdit.Mask.UseMaskAsDisplayFormat = False
@@ -480,7 +480,7 @@ Public Class C_GridDX
                         ' Stops at the first cell whose editor opens on a non-Boolean value,
                         ' leaving that cell focused and in edit mode. Check-box cells and cells
                         ' whose editor does not open are passed over.
-                        If dvEdit.EditingValue.GetType.Name <> "Boolean" Then
+                        If dvEdit.EditingValue Is Nothing OrElse dvEdit.EditingValue.GetType.Name <> "Boolean" Then
                             Exit Sub
                         End If
                     End If
