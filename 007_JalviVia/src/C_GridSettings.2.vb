@@ -137,33 +137,38 @@ Public Class C_GridSettings
         Dim StoreFormatRules As Boolean = gridView.OptionsLayout.StoreFormatRules
         Dim StoreLayout As Boolean = gridView.OptionsLayout.Columns.StoreLayout
 
-        gridView.OptionsLayout.StoreAllOptions = False
-        gridView.OptionsLayout.StoreAppearance = False
-        gridView.OptionsLayout.StoreDataSettings = False
-        gridView.OptionsLayout.StoreVisualOptions = False
-        gridView.OptionsLayout.Columns.StoreLayout = False
-        gridView.OptionsLayout.StoreFormatRules = True
+        Try
+            Try
+                gridView.OptionsLayout.StoreAllOptions = False
+                gridView.OptionsLayout.StoreAppearance = False
+                gridView.OptionsLayout.StoreDataSettings = False
+                gridView.OptionsLayout.StoreVisualOptions = False
+                gridView.OptionsLayout.Columns.StoreLayout = False
+                gridView.OptionsLayout.StoreFormatRules = True
 
-        gridView.RestoreLayoutFromStream(msLayout)
-        ' Rewinds so the same stream can be restored again.
-        msLayout.Seek(0, SeekOrigin.Begin)
+                gridView.RestoreLayoutFromStream(msLayout)
+                ' Rewinds so the same stream can be restored again.
+                msLayout.Seek(0, SeekOrigin.Begin)
+            Finally
+                ' Puts back the caller's layout options, so later full layout saves and loads behave
+                ' as before.
+                gridView.OptionsLayout.StoreAllOptions = StoreAllOptions
+                gridView.OptionsLayout.StoreAppearance = StoreAppearance
+                gridView.OptionsLayout.StoreDataSettings = StoreDataSettings
+                gridView.OptionsLayout.StoreVisualOptions = StoreVisualOptions
+                gridView.OptionsLayout.StoreFormatRules = StoreFormatRules
+                gridView.OptionsLayout.Columns.StoreLayout = StoreLayout
+            End Try
 
-        ' Puts back the caller's layout options, so later full layout saves and loads behave
-        ' as before.
-        gridView.OptionsLayout.StoreAllOptions = StoreAllOptions
-        gridView.OptionsLayout.StoreAppearance = StoreAppearance
-        gridView.OptionsLayout.StoreDataSettings = StoreDataSettings
-        gridView.OptionsLayout.StoreVisualOptions = StoreVisualOptions
-        gridView.OptionsLayout.StoreFormatRules = StoreFormatRules
-        gridView.OptionsLayout.Columns.StoreLayout = StoreLayout
-
-        Dim ColID As Integer
-        For c As Integer = 0 To gridView.Columns.Count - 1
-            ColID = gridView.Columns(c).AbsoluteIndex
-            ColID = Convert.ToInt32(Mid(gridView.Columns(c).Tag, (InStr(gridView.Columns(c).Tag, "_") + 1)))
-            Dim col As DevExpress.XtraGrid.Columns.GridColumn = gridView.Columns(c)
-        Next
-        gridView.EndUpdate()
+            Dim ColID As Integer
+            For c As Integer = 0 To gridView.Columns.Count - 1
+                ColID = gridView.Columns(c).AbsoluteIndex
+                Integer.TryParse(Mid(gridView.Columns(c).Tag, (InStr(gridView.Columns(c).Tag, "_") + 1)), ColID)
+                Dim col As DevExpress.XtraGrid.Columns.GridColumn = gridView.Columns(c)
+            Next
+        Finally
+            gridView.EndUpdate()
+        End Try
     End Sub
 
     Private Function FormatRulesSave() As MemoryStream
