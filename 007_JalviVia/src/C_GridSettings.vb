@@ -75,6 +75,7 @@ Public Class C_GridSettings
     End Sub
 
     Public Sub StoreColumnSettings(ByVal isGenerator As Boolean)
+        listColumns.Clear()
         For lngCol As Integer = 0 To gridView.Columns.Count - 1
             Dim colID As Integer = lngCol + 1
             If isGenerator Then
@@ -84,8 +85,7 @@ Public Class C_GridSettings
             Else
                 colID = gridView.Columns(lngCol).AbsoluteIndex
             End If
-            ' Entries pile up across calls. Restore takes the first entry with a matching ID, so
-            ' the earliest snapshot wins.
+            ' Entries from earlier calls are cleared first, so restore uses the latest snapshot.
             AddColumn(gridView.Columns(lngCol), colID)
         Next
     End Sub
@@ -124,9 +124,9 @@ Public Class C_GridSettings
             Next
 
             For Each summaryInfo As C_GridColumnSummary In listColumnSummaries
-                ' Column summaries are matched by field name. Those whose field no longer has a
-                ' column are skipped.
-                Dim column As GridColumn = gridView.Columns.ColumnByFieldName(summaryInfo.FieldName)
+                ' Column summaries are matched by the owning column's field name. Those whose
+                ' owning column no longer exists are skipped.
+                Dim column As GridColumn = gridView.Columns.ColumnByFieldName(summaryInfo.ColFieldName)
                 If column IsNot Nothing Then
                     Dim newSummaryItem As GridColumnSummaryItem = New GridColumnSummaryItem(summaryInfo.SummaryType, summaryInfo.FieldName, summaryInfo.DisplayFormat)
                     newSummaryItem.Mode = summaryInfo.Mode
@@ -239,7 +239,8 @@ Public Class C_GridSettings
 
         For lngCol As Integer = 0 To gridView.Columns.Count - 1
             Dim lngAbsoluteIndex As Integer = gridView.Columns(lngCol).AbsoluteIndex
-            Dim lngID_Column As Integer = Convert.ToInt32(Mid(CStr(gridView.Columns(lngCol).Tag), InStr(CStr(gridView.Columns(lngCol).Tag), "_") + 1))
+            Dim lngID_Column As Integer
+            Integer.TryParse(Mid(CStr(gridView.Columns(lngCol).Tag), InStr(CStr(gridView.Columns(lngCol).Tag), "_") + 1), lngID_Column)
             Dim gridCol As GridColumn = gridView.Columns(lngCol)
         Next
         gridView.EndUpdate()
