@@ -43,20 +43,21 @@ Public Class C_PrintXtra
 		'Datei über den RichEditDocumentServer drucken
 		_Copies = Copies
 		Dim printComplete As Boolean = False
-		Dim reds As RichEditDocumentServer = New RichEditDocumentServer()
-		reds.LoadDocument(filePath)
-		Using ps As PrintingSystem = New PrintingSystem()
-			' The handler has to be attached before Print so the copy count lands on the printer
-			' settings of this job.
-			AddHandler ps.StartPrint, AddressOf ReportOnStartPrint
-			Using compositeLink As PrintableComponentLink = New PrintableComponentLink(ps)
-				compositeLink.Component = reds
-				compositeLink.Print()
-			End Using
+		Using reds As RichEditDocumentServer = New RichEditDocumentServer()
+			reds.LoadDocument(filePath)
+			Using ps As PrintingSystem = New PrintingSystem()
+				' The handler has to be attached before Print so the copy count lands on the printer
+				' settings of this job.
+				AddHandler ps.StartPrint, AddressOf ReportOnStartPrint
+				Using compositeLink As PrintableComponentLink = New PrintableComponentLink(ps)
+					compositeLink.Component = reds
+					compositeLink.Print()
+				End Using
 
-			' This is reached only when loading and printing did not throw; errors propagate
-			' rather than producing False.
-			printComplete = True
+				' This is reached only when loading and printing did not throw; errors propagate
+				' rather than producing False.
+				printComplete = True
+			End Using
 		End Using
 
 		Return printComplete
@@ -145,6 +146,8 @@ Public Class C_PrintXtra
 				' The PDF subject is the bar item's category name, or "Export" when the item has
 				' no category.
 				printLink.PrintingSystemBase.ExportToPdf(pathToExportedFile, AddPdfDocumentDescription(Path.GetFileNameWithoutExtension(pathToExportedFile), If(bbiItem.Category IsNot Nothing, bbiItem.Category.Name, "Export"), "", PdfJpegImageQuality.Highest))
+				printLink.Dispose()
+				psbPdfExport.Dispose()
 			Case "bbiExportToRTF"
 				pathToExportedFile = strFilePath & strFileName & ".rtf"
 				gv.ExportToRtf(pathToExportedFile)
@@ -292,17 +295,19 @@ Public Class C_PrintXtra
 		Dim currentCursor As Cursor = System.Windows.Forms.Cursor.Current
 		System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 		' Create a blank document.
-		Dim wbook As IWorkbook = New SpreadsheetControl().Document
-		' Access the worksheet.
-		Dim dataSheet As Worksheet = wbook.Worksheets(0)
-		dataSheet.Name = strWorksheetName
-		' Import data starting from a specific cell.
-		dataSheet.Import(dtSource, True, 0, 0)
+		Using spreadsheet As New SpreadsheetControl()
+			Dim wbook As IWorkbook = spreadsheet.Document
+			' Access the worksheet.
+			Dim dataSheet As Worksheet = wbook.Worksheets(0)
+			dataSheet.Name = strWorksheetName
+			' Import data starting from a specific cell.
+			dataSheet.Import(dtSource, True, 0, 0)
 
-		' Format the worksheet table.
-		dataSheet.Columns.AutoFit(0, dtSource.Columns.Count - 1)
-		' Save the document as an XLSX file.
-		wbook.SaveDocument(strFileNamePath, DevExpress.Spreadsheet.DocumentFormat.Xlsx)
+			' Format the worksheet table.
+			dataSheet.Columns.AutoFit(0, dtSource.Columns.Count - 1)
+			' Save the document as an XLSX file.
+			wbook.SaveDocument(strFileNamePath, DevExpress.Spreadsheet.DocumentFormat.Xlsx)
+		End Using
 
 		System.Windows.Forms.Cursor.Current = currentCursor
 		' The saved workbook is opened right after the cursor is restored.
@@ -370,6 +375,8 @@ Public Class C_PrintXtra
 				pathToExportedFile = strFilePath & strFileName & ".pdf"
 				' The title comes from the file name and the subject is always "Export".
 				printLink.PrintingSystemBase.ExportToPdf(pathToExportedFile, AddPdfDocumentDescription(pathToExportedFile))
+				printLink.Dispose()
+				psbPdfExport.Dispose()
 			Case "bbiExportToRTF"
 				pathToExportedFile = strFilePath & strFileName & ".rtf"
 				lv.ExportToRtf(pathToExportedFile)
@@ -427,6 +434,8 @@ Public Class C_PrintXtra
 
 				pathToExportedFile = strFilePath & strFileName & ".pdf"
 				printLink.PrintingSystemBase.ExportToPdf(pathToExportedFile, AddPdfDocumentDescription(pathToExportedFile))
+				printLink.Dispose()
+				psbPdfExport.Dispose()
 			Case "bbiExportToRTF"
 				pathToExportedFile = strFilePath & strFileName & ".rtf"
 				tv.ExportToRtf(pathToExportedFile)
@@ -569,6 +578,9 @@ Public Class C_PrintXtra
 		' The caller gets the current settings even when defaults were used, so the next call
 		' restores them instead of rebuilding.
 		bHeaderFooterSettings = o.ToArray
+		vPrintPreviewToo.Dispose()
+		_Link.PrintingSystem.Dispose()
+		_Link.Dispose()
 	End Sub
 	Public Shared Sub DruckPreview(gc As GridControl, Caption As String)
 		DruckPreview(gc, Caption, 0, Nothing)
