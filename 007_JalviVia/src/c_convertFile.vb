@@ -40,6 +40,7 @@ Public Class c_convertFile
                 vDoc.CreateNewDocument(False)
                 DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("{0:T} Error:{1} -> {2}", Date.Now, ex.Message, pFilePathByRef) + Environment.NewLine,
                                                 "Fehlermeldung", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                vDoc.Dispose()
                 Exit Function
             End Try
 
@@ -90,6 +91,7 @@ Public Class c_convertFile
                 vDoc.CreateNewDocument(False)
                 DevExpress.XtraEditors.XtraMessageBox.Show(String.Format("{0:T} Error:{1} -> {2}", Date.Now, ex.Message, pFilePathByRef) + Environment.NewLine,
                                                 "Fehlermeldung", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                vDoc.Dispose()
                 Exit Function
             End Try
 
@@ -118,6 +120,7 @@ Public Class c_convertFile
             vDoc.SaveDocument(stream1, pTargetFormat)
             stream1.Close()
             ToDocumentFormat = True
+            vDoc.Dispose()
         End If
     End Function
 
@@ -141,10 +144,11 @@ Public Class c_convertFile
                     ' no pages yields Nothing.
                     For i As Integer = 1 To pageCount
                         ' Travel to page, and create the image
-                        Dim image As Image = pdfProcessor.CreateBitmap(i, ImageQuality)
-                        ' only the first page is returned
-                        image.Save(ms, Imaging.ImageFormat.Jpeg)
-                        Return ms.ToArray
+                        Using image As Image = pdfProcessor.CreateBitmap(i, ImageQuality)
+                            ' only the first page is returned
+                            image.Save(ms, Imaging.ImageFormat.Jpeg)
+                            Return ms.ToArray
+                        End Using
                     Next
                 End Using
             Catch ex As Exception
