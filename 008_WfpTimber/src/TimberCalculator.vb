@@ -109,7 +109,7 @@ Public Class TimberCalculator
                 Dim SQL As String
                 Dim dt As DataTable
 
-                ' The dot form feeds both the SQL literal and CDbl below.
+                ' The dot form feeds both the SQL literal and the invariant parse below.
                 pDM = Replace(pDM, ",", ".")
                 Dim sqlDM As String = SqlNumber(pDM)
                 ' R1/R2 are the diameter bounds and V1/V2 the bark values on either side of the
@@ -242,7 +242,7 @@ Public Class TimberCalculator
                 ' whose GUELTIG_BIS comes first. Open-ended rows sort as 01.01.2050, and ties go
                 ' to the lowest ID. Style 104 is dd.mm.yyyy.
                 If dt.Rows.Count > 0 Then
-                    Dim DM As Double = CDbl(pDM)
+                    Dim DM As Double = Double.Parse(pDM, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture)
 
                     ' Equal bounds would divide by zero, so V1 is taken directly.
                     If dt.Rows(0).Item("R2") - dt.Rows(0).Item("R1") = 0 Then
