@@ -24,23 +24,23 @@ Partial Public Class C_XML
         End If
 
         Dim _TABELLEN_ADR_JOURNAL As XElement = _TABELLEN_VERWEISEXElement(0)
-        _TABELLEN_ADR_JOURNAL.Add(New XElement("ADR_JOURNAL_DOC", ""))
+        Dim _ADR_JOURNAL_DOC As New XElement("ADR_JOURNAL_DOC", "")
+        _TABELLEN_ADR_JOURNAL.Add(_ADR_JOURNAL_DOC)
 
         For i As Integer = 0 To _dt.Columns.Count - 1
             ' DBNull turns into "" here, so null columns become empty elements.
             If _Datarow(i).ToString = "" Then
-                ' ElementAt counts ADR_JOURNAL_DOC elements across the selected containers in
-                ' document order. Fewer than _index + 1 throws ArgumentOutOfRangeException.
-                _TABELLEN_VERWEISEXElement.Elements("ADR_JOURNAL_DOC").ElementAt(_index).Add(New XElement(_dt.Columns(i).ColumnName.ToString, String.Empty))
+                ' Fields go to the ADR_JOURNAL_DOC added above.
+                _ADR_JOURNAL_DOC.Add(New XElement(_dt.Columns(i).ColumnName.ToString, String.Empty))
             Else
                 If _dt.Columns(i).DataType.Name = "DateTime" Then
-                    _TABELLEN_VERWEISEXElement.Elements("ADR_JOURNAL_DOC").ElementAt(_index).Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, Format(_Datarow(i), "dd.MM.yyyy HH:mm:ss"))))
+                    _ADR_JOURNAL_DOC.Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, Format(_Datarow(i), "dd.MM.yyyy HH:mm:ss"))))
                 ElseIf _dt.Columns(i).DataType.Name = "Byte[]" Then
                     ' Base64 grows the content by about a third: 10 bytes give 16 characters.
                     Dim Bild_vignette As String = Convert.ToBase64String(_Datarow(i))
-                    _TABELLEN_VERWEISEXElement.Elements("ADR_JOURNAL_DOC").ElementAt(_index).Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, Bild_vignette.ToString)))
+                    _ADR_JOURNAL_DOC.Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, Bild_vignette.ToString)))
                 Else
-                    _TABELLEN_VERWEISEXElement.Elements("ADR_JOURNAL_DOC").ElementAt(_index).Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, _Datarow(i).ToString)))
+                    _ADR_JOURNAL_DOC.Add(New XElement(_dt.Columns(i).ColumnName.ToString, IIf(_Datarow(i).ToString = "", String.Empty, _Datarow(i).ToString)))
                 End If
             End If
         Next
