@@ -127,14 +127,14 @@ Partial Public Class C_XML
                         _DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Select(Function(WPV_KOPF) WPV_KOPF)(0).Add(New XElement(_dt.Columns.Item(datacolumncounter).ColumnName.ToString, _
                                                                                                                                                    IIf(.Item(datacolumncounter).ToString = "", String.Empty, Format(.Item(datacolumncounter), "dd.MM.yyyy HH:mm:ss"))))
                     ElseIf _dt.Columns.Item(datacolumncounter).DataType.Name = "Byte[]" Then
-                        _DokumentXML.Elements("ADRESSES").Elements("DATA_BINARY").Select(Function(ADRESSES) ADRESSES)(0).AddFirst(New XElement("WPV_KOPF_BINARY", ""))
+                        _DokumentXML.Elements("WPV").Elements("DATA_BINARY").Select(Function(WPV) WPV)(0).AddFirst(New XElement("WPV_KOPF_BINARY", ""))
                         ' Base64 turns every 3 bytes into 4 characters, for example the bytes 1,
                         ' 2, 3 into "AQID".
                         Dim xmlfile As Object = Convert.ToBase64String(CType(.Item(datacolumncounter), Byte()))
 
-                        ' The GUID and the data go into the first ADR_BINARY under
-                        ' ADRESSES/DATA_BINARY, so that element must already exist.
-                        Dim foo As IEnumerable(Of XElement) = _DokumentXML.Elements("ADRESSES").Elements("DATA_BINARY").Elements("ADR_BINARY").Select(Function(ADR) ADR)
+                        ' The GUID and the data go into the first WPV_KOPF_BINARY under
+                        ' WPV/DATA_BINARY, so DATA_BINARY must already exist.
+                        Dim foo As IEnumerable(Of XElement) = _DokumentXML.Elements("WPV").Elements("DATA_BINARY").Elements("WPV_KOPF_BINARY").Select(Function(ADR) ADR)
                         foo(0).Add(New XElement("GUID", GUID))
                         foo(0).Add(New XElement(_dt.Columns.Item(datacolumncounter).ColumnName.ToString, _
                                                                                                                                                        IIf(.Item(datacolumncounter).ToString = "", String.Empty, xmlfile.ToString)))
