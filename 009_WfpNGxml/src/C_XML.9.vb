@@ -6,12 +6,13 @@ Partial Public Class C_XML
 		' The passed-in document is replaced by a fresh load from _PathFileName. Because the
 		' parameter is ByVal, the caller's variable never sees this document or the changes below.
 		_DokumentXML = XDocument.Load(_PathFileName)
-		' Add appends the new WPV_NACHWEIS as the last child of the first WPV_KOPF. The lines
-		' below find it by _index, counted across the WPV_NACHWEIS of every WPV_KOPF, so _index
-		' must equal the number of entries that existed before this call.
-		_DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Select(Function(WPV) WPV)(0).Add(New XElement("WPV_NACHWEIS", ""))
-		' If _index is off, these fields land in an existing entry instead of the new one. If it
-		' is past the end, the call fails with an exception.
+		' Add appends the new WPV_NACHWEIS as the last child of the first WPV_KOPF. _index is
+		' then set to its position among the WPV_NACHWEIS of every WPV_KOPF, and the lines
+		' below find it by that position.
+		Dim NeuNachweis As New XElement("WPV_NACHWEIS", "")
+		_DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Select(Function(WPV) WPV)(0).Add(NeuNachweis)
+		_index = _DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Elements("WPV_NACHWEIS").ToList().IndexOf(NeuNachweis)
+		' These fields are added to the new entry.
 		_DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Elements("WPV_NACHWEIS").Select(Function(WPV_NACHWEIS) WPV_NACHWEIS)(_index).Add(New XElement("ID_LOCAL", ID))
 		_DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Elements("WPV_NACHWEIS").Select(Function(WPV_NACHWEIS) WPV_NACHWEIS)(_index).Add(New XElement("GUID_LOCAL", GUID))
 		_DokumentXML.Elements("WPV").Elements("DATA").Elements("WPV_KOPF").Elements("WPV_NACHWEIS").Select(Function(WPV_NACHWEIS) WPV_NACHWEIS)(_index).Add(New XElement("ID_KOPF_LOCAL", ID_KOPF))
