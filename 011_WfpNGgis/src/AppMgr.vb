@@ -110,7 +110,7 @@ Friend Class AppMgr
             Dim MssgStr As String = "Fehler: Ungültige Eingabeparameter" + vbNewLine + vbNewLine +
                 "Anzahl Eingabeparameter: " & My.Application.CommandLineArgs.Count & vbNewLine
             For I As Integer = 0 To My.Application.CommandLineArgs.Count - 1
-                MssgStr += "Eingabeparameter " & (I + 1).ToString() & ": " & My.Application.CommandLineArgs(I)
+                MssgStr += "Eingabeparameter " & (I + 1).ToString() & ": " & My.Application.CommandLineArgs(I) & vbNewLine
             Next
             MelriTo.C_MssgBox.ucMssgBox(MssgStr, MelriTo.ucMssgBoxTyp.ucOk_Error, "", "")
             Exit Sub
@@ -132,9 +132,10 @@ Friend Class AppMgr
                         Case "Persist Security Info".ToUpper(), "Data Source".ToUpper(), "Initial Catalog".ToUpper(), "User ID".ToUpper(), "Password".ToUpper()
                             ConnStr_temp = ConnStr_temp & IIf(ConnStr_temp = "", "", ";") & _ConnStr(I)
                         Case "Integrated Security".ToUpper()
-                            ' Any given value, including False, is written as "Integrated
-                            ' Security=True".
-                            ConnStr_temp = ConnStr_temp & IIf(ConnStr_temp = "", "", ";") & "Integrated Security=True"
+                            ' A value of False or No is written as "Integrated Security=False";
+                            ' any other value is written as "Integrated Security=True".
+                            Dim ISecValue As String = Mid(_ConnStr(I), InStr(_ConnStr(I), "=") + 1).Trim().ToLower()
+                            ConnStr_temp = ConnStr_temp & IIf(ConnStr_temp = "", "", ";") & "Integrated Security=" & IIf(ISecValue = "false" OrElse ISecValue = "no", "False", "True")
                     End Select
                 End If
             Next
