@@ -44,6 +44,7 @@ Public Class C_Controls
                     .ValueLock = Not row("EINGABE")
                     .ValueRequired = row("PLICHT")
                 End With
+                RefreshEingabePlicht.Add(New Object() {controls(0).Name, CBool(Not row("EINGABE")), CBool(row("PLICHT"))})
             ElseIf controls(0).GetType().Name = "ucDate" Then
 
                 CType(controls(0), ucDate).ValueLock = Not row("EINGABE")
