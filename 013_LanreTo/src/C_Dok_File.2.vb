@@ -79,9 +79,9 @@ Public MustInherit Class C_Dok_File
         Try
             ' Any existing file is removed before the new one is created.
             If IO.File.Exists(fileName) Then IO.File.Delete(fileName)
-            Dim fs As New IO.FileStream(fileName, IO.FileMode.Create)
-            fs.Write(FileData, 0, FileData.Length - 1)
-            fs.Close()
+            Using fs As New IO.FileStream(fileName, IO.FileMode.Create)
+                fs.Write(FileData, 0, FileData.Length)
+            End Using
             ' True only once the stream has been written and closed.
             RestoreFile = True
         Catch ex As Exception
