@@ -85,7 +85,7 @@ Public MustInherit Class C_Dok_File
     End Function
     Protected Function RestoreFile(ByVal fileName As String, ByRef FileData As Byte()) As Boolean
 
-        Dim strm As IO.FileStream
+        Dim strm As IO.FileStream = Nothing
         Dim bRet As Boolean = False
         ' An existing file is deleted before being rewritten. Any error is shown to the user and
         ' makes the result False.
@@ -102,6 +102,10 @@ Public MustInherit Class C_Dok_File
             C_MssgBox.ucMssgBox("Fehler: " & ControlChars.NewLine & ControlChars.NewLine & _
                                 "Path: " & fileName & ControlChars.NewLine & ControlChars.NewLine & _
                                 ex.Message, ucMssgBoxTyp.App_Error, "", "")
+        Finally
+            If strm IsNot Nothing Then
+                strm.Close()
+            End If
         End Try
         Return bRet
     End Function
