@@ -99,6 +99,7 @@ Public Class C_Dok_File_BM
                             If Environment.UserDomainName = "SELBETRO" AndAlso Environment.UserName = "quaralor" Then
                                 System.IO.File.Delete(strPathAll)
                             Else
+                                DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
                                 C_MssgBox.ucMssgBox("Im Dateisystem dürfen nicht zwei Dateinamen " _
                                                     & vbCrLf & "[" & strPathAll & "]" & vbCrLf _
                                                     & " mit demselben Dateinamen vorhanden sein." & vbCrLf _
@@ -114,9 +115,9 @@ Public Class C_Dok_File_BM
                     Dim _dt As DataTable = C_Data.Table("SELECT " & strCol & " FROM BM_KOPF_DOKUMENTE WHERE ID = " & dt.Rows(i).Item("ID"))
                     Dim MyFile As Byte() = DirectCast(_dt.Rows(0)(0), Byte())
                     ' FileMode.Create replaces any file already at this path.
-                    Dim MyData As New System.IO.FileStream(strPathAll, System.IO.FileMode.Create)
-                    MyData.Write(MyFile, 0, MyFile.Length)
-                    MyData.Close()
+                    Using MyData As New System.IO.FileStream(strPathAll, System.IO.FileMode.Create)
+                        MyData.Write(MyFile, 0, MyFile.Length)
+                    End Using
                     ' The blob is cleared only after the file is written. The NULL takes the row
                     ' out of the export query, so a later run picks up only the rows not yet
                     ' exported.
@@ -124,6 +125,7 @@ Public Class C_Dok_File_BM
 
                 Catch ex As Exception
                     ' Rows exported before the failing one stay exported.
+                    DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
                     C_MssgBox.ucMssgBox(ex.Message, ucMssgBoxTyp.FehlerOK, "", "")
                     Exit Sub
                 End Try
@@ -199,7 +201,7 @@ Public Class C_Dok_File_BM
 
         If Not IsFileSystem Then
             Dim dt As DataTable = C_Data.Table(String.Format("SELECT {0}_DOKUMENT_FILE DOKUMENT_FILE , {0}_DOKUMENT DOKUMENT_NAME FROM BM_KOPF_DOKUMENTE WHERE {0}_DOKUMENT IS NOT NULL AND ID_BM_KOPF = " & ID_KOPF, strTyp))
-            If dt.Rows.Count > 0 Then
+            If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item("DOKUMENT_FILE")) Then
                 ' Database mode writes the first matching blob into the temp folder under its
                 ' stored name, and returns "" if RestoreFile fails.
                 strFileName = System.IO.Path.Combine(System.IO.Path.GetTempPath(), dt.Rows(0).Item("DOKUMENT_NAME").ToString)
