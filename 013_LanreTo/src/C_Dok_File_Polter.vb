@@ -53,10 +53,12 @@ Public Class C_Dok_File_Polter
 
             Dim strSubPath As String = strMainPath
             If dt.Rows(i).Item("VERZEICHNIS").ToString <> "" Then
-                ' The subfolder is used only when CheckPath succeeds; otherwise the file goes
-                ' straight into the root.
+                ' When the subfolder cannot be made, the export stops and the row keeps its blob.
                 If CheckPath(strMainPath & "\" & dt.Rows(i).Item("VERZEICHNIS").ToString) Then
                     strSubPath += "\" & dt.Rows(i).Item("VERZEICHNIS").ToString
+                Else
+                    DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+                    Exit Sub
                 End If
             End If
 
@@ -67,7 +69,8 @@ Public Class C_Dok_File_Polter
             If Mid(dt.Rows(i).Item("FILENAME").ToString, 1, Len(strPre)) = strPre Then
                 strSubPath &= "\" & dt.Rows(i).Item("FILENAME")
             Else
-                strSubPath &= "\" & strPre & dt.Rows(i).Item("FILENAME")
+                strPath = strPre & "_" & dt.Rows(i).Item("FILENAME").ToString
+                strSubPath &= "\" & strPath
             End If
 
             Try
@@ -78,9 +81,11 @@ Public Class C_Dok_File_Polter
                 MyData.Close()
                 ' Clearing the blob takes the row out of the export query, so a rerun continues
                 ' with the rows not yet exported.
-                C_Data.ExecuteSQL("UPDATE POLTER_DOKUMENTE SET DOKUMENT_FILE = NULL WHERE ID = " & dt.Rows(i).Item("ID"))
+                C_Data.ExecuteSQL("UPDATE POLTER_DOKUMENTE SET DOKUMENT_FILE = NULL, DOKUMENT = @DOKUMENT WHERE ID = " & dt.Rows(i).Item("ID"),
+                                  C_Data.ParBindNVarCh("DOKUMENT", 1000, strPath))
 
             Catch ex As Exception
+                DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
                 C_MssgBox.ucMssgBox(ex.Message, ucMssgBoxTyp.FehlerOK, "", "")
                 Exit Sub
             End Try
@@ -266,6 +271,8 @@ Public Class C_Dok_File_Polter
             If strDirectory <> "" Then
                 If CheckPath(strMainPath & "\" & strDirectory) = True Then
                     strActPath += "\" & strDirectory
+                Else
+                    Exit Function
                 End If
             End If
             strActPath += "\" & strFileName
