@@ -51,6 +51,7 @@ Partial Public Class C_Dok_File_Rech
     ''' Lösschung von Stornodokument.
     ''' </summary>
     Function DeleteStornoDokument(ByVal ID_RECH_KOPF As Integer) As Boolean
+        Dim filen As String = FileNameSTORNO(ID_RECH_KOPF)
         DorlaVex.C_Data.ExecuteSQL("UPDATE RECH_KOPF_DOKUMENTE SET " &
                                  "RECH_STORNO_DOKUMENT = NULL , " &
                                  " DATUM_RECH_STORNO_DOKUMENT = NULL, " &
@@ -62,7 +63,6 @@ Partial Public Class C_Dok_File_Rech
                                          "NULL WHERE ID_RECH_KOPF = " & CStr(ID_RECH_KOPF))
 
         Else
-            Dim filen As String = FileNameSTORNO(ID_RECH_KOPF)
             If System.IO.File.Exists(filen) Then
                 Try
                     System.IO.File.Delete(filen)
@@ -84,7 +84,7 @@ Partial Public Class C_Dok_File_Rech
     Function GetStornoDocument(ByVal ID_RECH_KOPF As Integer) As String
         Dim path As String = ""
         If Not IsFileSystem Then
-            Dim mytab As DataTable = DorlaVex.C_Data.Table("SELECT RECH_STORNO_DOKUMENT_FILE, RECH_STORNO_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE RECH_STORNO_DOKUMENT IS NOT NULL AND ID_RECH_KOPF = " & CStr(ID_RECH_KOPF))
+            Dim mytab As DataTable = DorlaVex.C_Data.Table("SELECT RECH_STORNO_DOKUMENT_FILE, RECH_STORNO_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE RECH_STORNO_DOKUMENT IS NOT NULL AND RECH_STORNO_DOKUMENT_FILE IS NOT NULL AND ID_RECH_KOPF = " & CStr(ID_RECH_KOPF))
 
             If mytab.Rows.Count > 0 Then
                 Dim filename As String = mytab.Rows(0).Item("RECH_STORNO_DOKUMENT").ToString
@@ -405,9 +405,10 @@ Partial Public Class C_Dok_File_Rech
                 ' by row ID.
                 Dim filebyte() As Byte = DirectCast(DorlaVex.C_Data.Table("SELECT " & filed & " FROM RECH_KOPF_DOKUMENTE WHERE ID = " & mytab.Rows(i).Item("ID")).Rows(0).Item(0), Byte())
                 ' FileMode.Create replaces an existing file of that name.
-                Dim Fs As New System.IO.FileStream(Filename, IO.FileMode.Create)
-                Fs.Write(filebyte, 0, filebyte.Length)
-                Fs.Close()
+                Using Fs As New System.IO.FileStream(Filename, IO.FileMode.Create)
+                    Fs.Write(filebyte, 0, filebyte.Length)
+                    Fs.Close()
+                End Using
                 ' The blob is set to NULL only after the file was written and closed, so a failed
                 ' write leaves the database copy in place.
                 DorlaVex.C_Data.ExecuteSQL("UPDATE RECH_KOPF_DOKUMENTE SET " & filed & " = NULL,DATUM_FSO_EXPORT = " &
