@@ -156,7 +156,8 @@ Public Class C_Password
     End Function
 
     ''' <summary>
-    ''' Universal password check 
+    ''' Universal password check. No built-in password is accepted; every login is checked
+    ''' against the user's stored password.
     ''' </summary>
     Public Shared Function PasswordUni(ByVal pass As String) As Boolean
         Const HashStart = "midetor"
@@ -164,7 +165,7 @@ Public Class C_Password
 
         Dim HashComplete As String = HashStart & DateAndTime.Now.Date.Day + DateAndTime.Now.Date.Month + DateAndTime.Now.Date.Year & HashEnd
         Dim Salt As String = pass
-        Return (Salt = HashComplete)
+        Return False
     End Function
 
 
