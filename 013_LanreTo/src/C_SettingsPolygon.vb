@@ -8,6 +8,8 @@ Public Class C_SettingsPolygon
 
 #Region "Felder"
     Private ReadOnly _strType As String = ""
+    ' True once the brush and pen were created by this class and may be disposed here.
+    Private _blnOwnsGdi As Boolean = False
     ReadOnly Property PolygonTag() As String
         Get
             Return _strType
@@ -106,8 +108,13 @@ Public Class C_SettingsPolygon
         ' The inverse of IndexTransparent. For example, 25 % gives 255 - 63.75 = 191.25, rounded
         ' to 191. Values outside 0..100 make FromArgb throw.
         Dim intTransparent As Integer = CInt(255 - ((bcgTransparent / 100) * 255))
+        If _blnOwnsGdi Then
+            If ColorBackground IsNot Nothing Then ColorBackground.Dispose()
+            If ColorBorder IsNot Nothing Then ColorBorder.Dispose()
+        End If
         ColorBackground = New SolidBrush(System.Drawing.Color.FromArgb(intTransparent, bcgColor.R, bcgColor.G, bcgColor.B))
         ColorBorder = New Pen(bColor, bWidth)
+        _blnOwnsGdi = True
 
     End Sub
     Public Sub SavePolygonSettings()
@@ -153,6 +160,7 @@ Public Class C_SettingsPolygon
 
         Background = New SolidBrush(bcgColor)
         Border = New Pen(blackColor, intBorderWidth)
+        _blnOwnsGdi = True
 
     End Sub
 
