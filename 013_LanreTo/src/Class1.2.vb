@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Declares no members.
 ''' </summary>
-Public Class Class1
+Partial Public Class Class1
 
 End Class
