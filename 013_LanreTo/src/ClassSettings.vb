@@ -132,7 +132,7 @@ Public NotInheritable Class C_AppSettings
                 & " FROM " _
                 & " (select '" + propertyName + "' PROPERTY) M " _
                 & " LEFT JOIN EINST_EMAIL ON EINST_EMAIL.PROPERTY_NAME = M.PROPERTY " _
-                & " WHERE EINST_EMAIL.ID_USERS IS NULL OR EINST_EMAIL.ID_USERS = 0" & UserID)
+                & " AND (EINST_EMAIL.ID_USERS IS NULL OR EINST_EMAIL.ID_USERS = 0" & UserID & ")")
         ' Only the first returned row is used.
         If tbl.Rows.Count > 0 Then
             appSettings.Add(propertyName & "_HOST", tbl.Rows(0).Item("HOST").ToString())
@@ -150,12 +150,14 @@ Public NotInheritable Class C_AppSettings
             If CType(tbl.Rows(0).Item("USE_SYSTEM_SETTINGS"), Boolean) = True Then
                 Try
 
-                    Dim userPrincipal As UserPrincipal = UserPrincipal.Current
-                    appSettings.Add(propertyName & "_DOMAIN", userPrincipal.Context.ConnectedServer)
-                    appSettings.Add(propertyName & "_MAIL_FROM", userPrincipal.EmailAddress)
-                    appSettings.Add(propertyName & "_USERNAME", userPrincipal.EmailAddress)
-                    appSettings.Add(propertyName & "_PASSWORD", "")
-                    userPrincipal = Nothing
+                    Using userPrincipal As UserPrincipal = UserPrincipal.Current
+                        Using principalCtx As PrincipalContext = userPrincipal.Context
+                            appSettings.Add(propertyName & "_DOMAIN", userPrincipal.Context.ConnectedServer)
+                            appSettings.Add(propertyName & "_MAIL_FROM", userPrincipal.EmailAddress)
+                            appSettings.Add(propertyName & "_USERNAME", userPrincipal.EmailAddress)
+                            appSettings.Add(propertyName & "_PASSWORD", "")
+                        End Using
+                    End Using
                 Catch ex As Exception
                     If showErrMsg Then
                         C_MssgBox.Meldung("IN-GL-34{" & ex.Message & "}", ucMssgBoxTyp.Information, "", "")
