@@ -135,7 +135,7 @@ Public Class C_Layout
 
         If SpName <> "" Then
             If isInsert Then
-                myTBL = String.Format("INSERT INTO {0} ({1}) VALUES ({2}) SELECT IDENT_CURRENT('{0}')", TableName, SpName, SpValue)
+                myTBL = String.Format("INSERT INTO {0} ({1}) VALUES ({2}) SELECT SCOPE_IDENTITY()", TableName, SpName, SpValue)
                 ID_Item = "0" & C_Data.Table(myTBL).Rows(0)(0).ToString
             Else
                 myTBL = "UPDATE " & TableName & " SET " & SpName & " WHERE " & IDname & " IN (" & ID_Item & ")"
@@ -157,6 +157,8 @@ Public Class C_Layout
 
         Dim grD As Graphics = Graphics.FromImage(bmpDest)
         grD.DrawImage(bmp, 0, 0, bmpDest.Width - 4, bmpDest.Height - 4)
+        grD.Dispose()
+        bmp.Dispose()
 
         Return bmpDest
 
@@ -203,6 +205,7 @@ Public Class C_Layout
                 If itm.Controls.count <> 0 Then
                     'Nur bei Controlsammlungen Rekursiv aufrufen
                     RequiredCheckRecursive(pRequiredCheckByRef, pErrCode, itm.Controls, pCheckInvisibleFields, pTabPageByRef)
+                    If Not pRequiredCheckByRef Then Exit Sub
                 End If
                 If TypeOf (itm) Is IMidetorControls Then
                     Dim objCtrl As IMidetorControls = itm
