@@ -85,7 +85,7 @@ Public Class C_Lock
                     Else
                         If Application.ProductName = "WinforstPro NG PHA" Then
                             If pShowMsg Then
-                                C_MssgBox.Meldung("FE-GL-09{" & bez & "}{" & data.Rows(0).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
+                                C_MssgBox.Meldung("FE-GL-09{" & bez & "}{" & data.Rows(i).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
                             End If
                         End If
                     End If
@@ -298,7 +298,7 @@ Public Class C_Lock
                             lock = False
                             Return lock
                         Else
-                            C_MssgBox.Meldung("FE-GL-09{" & dtbez.Rows(0).Item(0).ToString & "}{" & dt.Rows(0).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
+                            C_MssgBox.Meldung("FE-GL-09{" & dtbez.Rows(0).Item(0).ToString & "}{" & dt.Rows(i).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
                             lock = False
                         End If
 
