@@ -14,7 +14,7 @@ Public Class JsonSerializationBinder : Implements ISerializationBinder
     Public Function BindToType(pAssemblyName As String, pTypeName As String) As Type Implements ISerializationBinder.BindToType
         ' Names under the old prefix are rewritten to begin with "LanviVo." before lookup.
         If pTypeName.StartsWith("MidetorComm.") Then
-            pTypeName = "LanviVo." & pTypeName.Substring(8)
+            pTypeName = "LanviVo." & pTypeName.Substring("MidetorComm.".Length)
         End If
 
         ' Without an assembly name, only the calling assembly and the core library are searched;
