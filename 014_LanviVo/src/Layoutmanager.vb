@@ -481,7 +481,7 @@ Public Class Layoutmanager
 	Private Sub LoadControlStateInfoCtr1(ByRef pControlByRef As Control, ByRef pInfoByRef As ControlStateInfo, ByRef pGCbyRef() As GridControl)
 		' Unlike LoadControlStateInfo, this also handles WinForms DataGridView and SplitContainer,
 		' but not TreeList or XtraTabControl.
-		If TypeOf pControlByRef Is DataGridView Then
+		If TypeOf pControlByRef Is DataGridView AndAlso TypeOf pInfoByRef Is GridViewStateInfo Then
 			For jj As Integer = 0 To CType(pControlByRef, DataGridView).Columns.Count - 1
 				If jj < CType(pInfoByRef, GridViewStateInfo).ColumnWidths.Count Then
 					CType(pControlByRef, DataGridView).Columns(jj).Width = CType(pInfoByRef, GridViewStateInfo).ColumnWidths(jj)
@@ -591,7 +591,7 @@ Public Class Layoutmanager
 			SaveFormStateInfoToDatabase(formInfo)
 
 			Select Case Application.ProductName
-				Case "WinforstPro NG", "ObneZoSN", "ObneZoBB", "ObneZoMV", "WinforstPro NG PHA", "WfpMaplex", "ObneZoHBF"
+				Case "WinforstPro NG", "ObneZoSN", "ObneZoBB", "ObneZoMV", "WinforstPro NG PHA", "WfpGenResDB", "WfpMaplex", "ObneZoHBF"
 					' The toolbar is saved only for the listed product names and a nonzero user.
 					If C_SharedData.ID_User <> 0 Then
 						For i As Integer = 0 To pXformByRef.Controls.Count - 1
@@ -698,12 +698,12 @@ Public Class Layoutmanager
 			IdOfForm = C_Data.Table("SELECT ISNULL(MAX(ID),0)+1 FROM POSITION_DEFAULT").Rows(0)(0)
 		End If
 		myTable = Nothing
-		sql = "INSERT INTO POSITION_DEFAULT (ID,NAME_OBJECT,VALUE_OBJECT) VALUES ( :p_id, :p_name, :p_value)"
+		sql = "INSERT INTO POSITION_DEFAULT (ID,NAME_OBJECT,VALUE_OBJECT) VALUES ( @p_id, @p_name, @p_value)"
 
 		Dim myPar(2) As SqlParameter
-		myPar(0) = New SqlParameter("p_id", IdOfForm)
-		myPar(1) = New SqlParameter("p_name", pFormInfo.UniqueName)
-		myPar(2) = New SqlParameter("p_value", SqlDbType.NVarChar)
+		myPar(0) = New SqlParameter("@p_id", IdOfForm)
+		myPar(1) = New SqlParameter("@p_name", pFormInfo.UniqueName)
+		myPar(2) = New SqlParameter("@p_value", SqlDbType.VarBinary) With {.Value = info}
 
 		C_Data.ExecuteSQL(sql, myPar)
 
@@ -904,7 +904,9 @@ Public Class Layoutmanager
 		 GetType(ControlStateInfo),
 		 GetType(GridViewStateInfo),
 		 GetType(SplitterContainerStateInfo),
-		 GetType(UcHelpStateInfo)
+		 GetType(UcHelpStateInfo),
+		 GetType(TreeListStateInfo),
+		 GetType(XtraTabStateInfo)
 		  }
 		Dim serializer As New XmlSerializer(GetType(FormStateInfo), types.ToArray)
 
@@ -922,13 +924,16 @@ Public Class Layoutmanager
 		 GetType(ControlStateInfo),
 		 GetType(GridViewStateInfo),
 		 GetType(SplitterContainerStateInfo),
-		 GetType(UcHelpStateInfo)
+		 GetType(UcHelpStateInfo),
+		 GetType(TreeListStateInfo),
+		 GetType(XtraTabStateInfo)
 		  }
 		Dim serializer As New XmlSerializer(GetType(FormStateInfo), types.ToArray)
 		' FileMode.Create overwrites an existing file.
-		Dim writer As New FileStream(pFileName, FileMode.Create)
-		serializer.Serialize(writer, info)
-		writer.Close()
+		Using writer As New FileStream(pFileName, FileMode.Create)
+			serializer.Serialize(writer, info)
+			writer.Close()
+		End Using
 
 	End Sub
 
