@@ -187,7 +187,7 @@ Public Class C_GridDX
         ci.Buttons.RemoveAt(0)
         ci.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTime
         ci.Mask.EditMask = "dd.MM.yyyy HH:mm:ss"
-        ci.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        ci.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         ci.DisplayFormat.FormatString = "dd.MM.yyyy HH:mm:ss"
         ci.AllowMouseWheel = False
         ci.Mask.UseMaskAsDisplayFormat = False
@@ -464,7 +464,7 @@ Public Class C_GridDX
                         ' The search stops at the first cell whose editor opens with a non-Boolean
                         ' value, so check boxes are passed over. If no such cell exists, focus
                         ' stays on the last cell tried.
-                        If CType(CType(pGcEditByRef.MainView, AdvBandedGridView).EditingValue, Object).GetType.Name <> "Boolean" Then
+                        If CType(pGcEditByRef.MainView, AdvBandedGridView).EditingValue Is Nothing OrElse CType(CType(pGcEditByRef.MainView, AdvBandedGridView).EditingValue, Object).GetType.Name <> "Boolean" Then
                             Exit Sub
                         End If
                     End If
