@@ -41,6 +41,7 @@ Public Class C_GridView_Menu
         gv.OptionsCustomization.AllowSort = IIf(Value, bolAllowSort, False)
         gv.OptionsCustomization.AllowFilter = IIf(Value, bolAllowFilter, False)
         gv.OptionsCustomization.AllowColumnMoving = IIf(Value, bolAllowColumnMoving, False)
+        gv.OptionsView.ShowGroupPanel = IIf(Value, bolShowGroupPanel, False)
 
         For i As Integer = 0 To gv.Columns.Count - 1
             gv.Columns.Item(i).OptionsFilter.AllowAutoFilter = IIf(Value, bolAllowFilter, False)
