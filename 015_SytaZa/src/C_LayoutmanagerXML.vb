@@ -342,8 +342,8 @@ Public Class C_LayoutmanagerXML
                         pGVbyRef.Columns(i).OptionsColumn.AllowMove = True
                         pGVbyRef.Columns(i).Caption = layoutValue(ix)(1)
                         If layoutValue(ix)(3) <> "" Then _
-                            pGVbyRef.Columns(ix).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric : _
-                            pGVbyRef.Columns(ix).DisplayFormat.FormatString =
+                            pGVbyRef.Columns(i).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric : _
+                            pGVbyRef.Columns(i).DisplayFormat.FormatString =
                             layoutValue(ix)(3)
                     End If
                 Next
@@ -763,8 +763,8 @@ Public Class C_LayoutmanagerXML
         '   load the filteroperator
         For ac As Integer = 0 To Anz - 1
 
-            If znrstrC.Contains("And") Then
-                Dim znrsub As String = znrstrC.Substring(0, znrstrC.IndexOf("And") + 3)
+            If znrstrC.Contains(" And ") Then
+                Dim znrsub As String = znrstrC.Substring(0, znrstrC.IndexOf(" And ") + 4)
                 ' The field name is the text between the first "[" and the next "]", and it picks
                 ' the column in the auto filter row.
                 Dim fieldfilt As String = znrsub.Substring(znrsub.IndexOf("[") + 1,
@@ -772,9 +772,9 @@ Public Class C_LayoutmanagerXML
                                                            znrsub.IndexOf("[") - 1)
                 If znrsub.Contains("=") Then
                     '   ohne Or
-                    Dim znrsub2 As String = znrsub.Substring(znrsub.IndexOf("=") + 3)
+                    Dim znrsub2 As String = znrsub.Substring(znrsub.IndexOf("=") + 2)
                     ' For "[Name] = 'abc' And [City] = 'x'", the slice up to "And" is "[Name] =
-                    ' 'abc' And". Skipping "= '" and removing quotes leaves "abc And", and cutting
+                    ' 'abc' And". Skipping "= " and removing quotes leaves "abc And", and cutting
                     ' the last four characters gives "abc".
                     Dim valumod As String = znrsub2.Replace("'", "")
 
