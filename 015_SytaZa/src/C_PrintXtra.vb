@@ -52,7 +52,7 @@ Public Class C_PrintXtra
     Public Shared Function PrintFile(ByRef pFilePathByRef As String, ByVal pCntCopies As Integer) As Boolean
         cntCopies = pCntCopies
         Dim bolDruck As Boolean = False
-        Dim wordOutput As DevExpress.XtraRichEdit.RichEditDocumentServer = New DevExpress.XtraRichEdit.RichEditDocumentServer()
+        Using wordOutput As DevExpress.XtraRichEdit.RichEditDocumentServer = New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
         wordOutput.LoadDocument(pFilePathByRef)
         Using ps As DevExpress.XtraPrinting.PrintingSystem = New DevExpress.XtraPrinting.PrintingSystem()
@@ -64,6 +64,7 @@ Public Class C_PrintXtra
                 link.Print()
             End Using
             bolDruck = True
+        End Using
         End Using
         Return bolDruck
     End Function
@@ -152,6 +153,8 @@ Public Class C_PrintXtra
                 ' The PDF subject is the bar item's category name, or "Export" when it has no
                 ' category.
                 pcl.PrintingSystemBase.ExportToPdf(FilePath, AddPdfDocumentDescription(Path.GetFileNameWithoutExtension(FilePath), If(pBiDx.Category IsNot Nothing, pBiDx.Category.Name, "Export"), "", PdfJpegImageQuality.Highest))
+                pcl.Dispose()
+                ps.Dispose()
 
             Case "bbiExportToRTF"
                 FilePath = pFilePath & pFileName & ".rtf"
@@ -187,10 +190,9 @@ Public Class C_PrintXtra
 
             Case "bbiExporttoJSON", "JSON"
 
-                ' FilePath is still empty here, so ExportToJson names the file itself as
-                ' "Export_yyyyMMdd_HHmmss.json" and does not use pFileName. On a write failure it
-                ' returns "", and then nothing is opened.
-                FilePath = ExportToJson(pGV, pFilePath, FilePath)
+                ' ExportToJson names the file from pFileName with a ".json" extension. On a write
+                ' failure it returns "", and then nothing is opened.
+                FilePath = ExportToJson(pGV, pFilePath, pFileName)
 
 
         End Select
@@ -297,14 +299,16 @@ Public Class C_PrintXtra
         Dim prevCursor As Cursor = Cursor.Current
         Cursor.Current = Cursors.WaitCursor
         ' The SpreadsheetControl is created only to obtain a workbook document.
-        Dim workbook As DevExpress.Spreadsheet.IWorkbook = New DevExpress.XtraSpreadsheet.SpreadsheetControl().Document
-        Dim worksheet As DevExpress.Spreadsheet.Worksheet = workbook.Worksheets(0)
-        worksheet.Name = pWorksheetName
-        ' The DataTable column names become row 0, and the data starts below them at column 0.
-        worksheet.Import(pDTsource, True, 0, 0)
-        worksheet.Columns.AutoFit(0, pDTsource.Columns.Count - 1)
-        ' The file is always saved as XLSX, whatever extension pFileNamePath has.
-        workbook.SaveDocument(pFileNamePath, DevExpress.Spreadsheet.DocumentFormat.Xlsx)
+        Using spreadsheetControl As New DevExpress.XtraSpreadsheet.SpreadsheetControl()
+            Dim workbook As DevExpress.Spreadsheet.IWorkbook = spreadsheetControl.Document
+            Dim worksheet As DevExpress.Spreadsheet.Worksheet = workbook.Worksheets(0)
+            worksheet.Name = pWorksheetName
+            ' The DataTable column names become row 0, and the data starts below them at column 0.
+            worksheet.Import(pDTsource, True, 0, 0)
+            worksheet.Columns.AutoFit(0, pDTsource.Columns.Count - 1)
+            ' The file is always saved as XLSX, whatever extension pFileNamePath has.
+            workbook.SaveDocument(pFileNamePath, DevExpress.Spreadsheet.DocumentFormat.Xlsx)
+        End Using
         Cursor.Current = prevCursor
         If pFileNamePath <> "" Then
             Try
@@ -372,9 +376,10 @@ Public Class C_PrintXtra
                 pcl.PaperKind = DXPaperKind.A4
                 pcl.CreateDocument()
                 FilePath = pFilePath & pFileName & ".pdf"
-                ' A full path is passed here, so the PDF title is built from the flattened path,
-                ' not just the file name.
-                pcl.PrintingSystemBase.ExportToPdf(FilePath, AddPdfDocumentDescription(FilePath))
+                ' Only the file name is passed here, so the PDF title is built from the file name.
+                pcl.PrintingSystemBase.ExportToPdf(FilePath, AddPdfDocumentDescription(Path.GetFileName(FilePath)))
+                pcl.Dispose()
+                ps.Dispose()
 
 
             Case "bbiExportToRTF"
@@ -441,7 +446,9 @@ Public Class C_PrintXtra
                 pcl.PaperKind = DXPaperKind.A4
                 pcl.CreateDocument()
                 FilePath = pFilePath & pFileName & ".pdf"
-                pcl.PrintingSystemBase.ExportToPdf(FilePath, AddPdfDocumentDescription(FilePath))
+                pcl.PrintingSystemBase.ExportToPdf(FilePath, AddPdfDocumentDescription(Path.GetFileName(FilePath)))
+                pcl.Dispose()
+                ps.Dispose()
 
 
             Case "bbiExportToRTF"
@@ -570,6 +577,9 @@ Public Class C_PrintXtra
         ' in the preview reach the caller through the ByRef array. The overloads without the array
         ' discard them.
         bByteHeaderFooterSettingsByRef = ms2.ToArray
+        printTool.Dispose()
+        compositeLink.PrintingSystem.Dispose()
+        compositeLink.Dispose()
 
     End Sub
 
