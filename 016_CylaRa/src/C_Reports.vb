@@ -585,6 +585,7 @@ Public Class C_Reports
         ' This call blocks until the designer is closed, so the storage reset below runs only
         ' afterwards.
         designTool.ShowRibbonDesignerDialog()
+        designTool.Dispose()
 
         SetStorageOptions(True)
     End Sub
@@ -666,73 +667,75 @@ Public Class C_Reports
     ''' </summary>
     Public Function FillZustexfRTF(ByVal ID As Integer, ByVal obj As Object) As String
         FillZustexfRTF = ""
-        Dim rtf As New DevExpress.XtraRichEdit.RichEditControl
-        ' For DBNull this sets an empty text, so the method returns "". Any other value must be a
-        ' Byte() holding RTF, which replaces this text when loaded.
-        rtf.Text = obj.ToString
-        If Not IsDBNull(obj) Then
-            Dim MS As New System.IO.MemoryStream(CType(obj, Byte()))
-            rtf.Document.LoadDocument(MS, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
-        End If
-        If rtf.Text = "" Then Exit Function
-
-        Dim TB As DataTable = C_Data.Table("SELECT KURZ, LANG, PACKAGE_AUFRUF FROM T_TEXTBAUSTEIN")
-        For i As Integer = 0 To TB.Rows.Count - 1
-            ' KURZ is matched literally. A block is only processed if its placeholder occurs at
-            ' least once.
-            If rtf.Document.FindAll(TB.Rows(i).Item("KURZ").ToString, DevExpress.XtraRichEdit.API.Native.SearchOptions.None).Length > 0 Then
-                Dim strFunc As String = TB.Rows(i).Item("PACKAGE_AUFRUF").ToString.Trim
-                If strFunc <> "" Then
-                    Dim strPackage As String = ""
-                    ' PACKAGE_AUFRUF has the form name(args). "dbo.fn_X('A',ID)" gives the name
-                    ' dbo.fn_X and the args 'A',ID. Without parentheses the name stays empty and
-                    ' the object lookup finds nothing.
-                    If InStr(strFunc, "(") <> 0 And Right(strFunc, 1) = ")" Then
-                        strPackage = Mid(strFunc, 1, InStr(strFunc, "(") - 1)
-                        strFunc = Mid(strFunc, InStr(strFunc, "(") + 1)
-                        strFunc = Mid(strFunc, 1, strFunc.Length - 1)
-                    End If
-                    ' The call is only made if an object of that name exists and is not a stored
-                    ' procedure. Otherwise the placeholder becomes the "not defined" text.
-                    If C_Data.Table(" Select  COUNT(name)  " & _
-                         "FROM dbo.sysobjects  " & _
-                         "WHERE   id = OBJECT_ID(N'" & strPackage.Replace("'", "''") & "')  " & _
-                        "AND OBJECTPROPERTY(id, N'IsProcedure') = 0 ").Rows(0)(0) > 0 Then
-                        Dim Parameter() As String = strFunc.Split(",")
-                        Dim strParam As String = ""
-                        For l As Integer = 0 To UBound(Parameter)
-                            strFunc = Parameter(l).ToString.Trim
-                            ' A quoted argument is passed on as a string literal with inner quotes
-                            ' doubled. Every unquoted argument is replaced by ID, whatever its
-                            ' text. With ID 42, "'A', x" becomes 'A',42.
-                            If Left(strFunc, 1) = "'" And Right(strFunc, 1) = "'" Then
-                                strFunc = Mid(strFunc, 2, strFunc.Length - 2)
-                                strParam &= IIf(strParam = "", "", ",") & "'" & strFunc.Replace("'", "''") & "'"
-                            Else
-                                strParam &= IIf(strParam = "", "", ",") & ID
-                            End If
-                        Next
-                        Try
-                            strFunc = C_Data.Table(" SELECT " & strPackage & "(" & strParam & ")").Rows(0)(0).ToString
-                        Catch ex As Exception
-                            ' A failing call writes the error text into the document instead of
-                            ' stopping the loop.
-                            strFunc = "Fehler!!!"
-                        End Try
-                    Else
-                        strFunc = "[Ergebnis ist nicht definiert$]"
-                    End If
-                Else
-                    ' Without a function call, the placeholder is replaced by the stored long
-                    ' text.
-                    strFunc = TB.Rows(i).Item("LANG").ToString
-                End If
-                ' ReplaceAll replaces every occurrence of the placeholder, not just the first.
-                rtf.Document.ReplaceAll(TB.Rows(i).Item("KURZ").ToString, strFunc, DevExpress.XtraRichEdit.API.Native.SearchOptions.None)
+        Using rtf As New DevExpress.XtraRichEdit.RichEditControl
+            ' For DBNull this sets an empty text, so the method returns "". Any other value must be a
+            ' Byte() holding RTF, which replaces this text when loaded.
+            rtf.Text = obj.ToString
+            If Not IsDBNull(obj) Then
+                Using MS As New System.IO.MemoryStream(CType(obj, Byte()))
+                    rtf.Document.LoadDocument(MS, DevExpress.XtraRichEdit.DocumentFormat.Rtf)
+                End Using
             End If
-        Next
-        TB = Nothing
-        FillZustexfRTF = rtf.Document.GetRtfText(rtf.Document.Range)
+            If rtf.Text = "" Then Exit Function
+
+            Dim TB As DataTable = C_Data.Table("SELECT KURZ, LANG, PACKAGE_AUFRUF FROM T_TEXTBAUSTEIN")
+            For i As Integer = 0 To TB.Rows.Count - 1
+                ' KURZ is matched literally. A block is only processed if its placeholder occurs at
+                ' least once.
+                If rtf.Document.FindAll(TB.Rows(i).Item("KURZ").ToString, DevExpress.XtraRichEdit.API.Native.SearchOptions.None).Length > 0 Then
+                    Dim strFunc As String = TB.Rows(i).Item("PACKAGE_AUFRUF").ToString.Trim
+                    If strFunc <> "" Then
+                        Dim strPackage As String = ""
+                        ' PACKAGE_AUFRUF has the form name(args). "dbo.fn_X('A',ID)" gives the name
+                        ' dbo.fn_X and the args 'A',ID. Without parentheses the name stays empty and
+                        ' the object lookup finds nothing.
+                        If InStr(strFunc, "(") <> 0 And Right(strFunc, 1) = ")" Then
+                            strPackage = Mid(strFunc, 1, InStr(strFunc, "(") - 1)
+                            strFunc = Mid(strFunc, InStr(strFunc, "(") + 1)
+                            strFunc = Mid(strFunc, 1, strFunc.Length - 1)
+                        End If
+                        ' The call is only made if an object of that name exists and is not a stored
+                        ' procedure. Otherwise the placeholder becomes the "not defined" text.
+                        If C_Data.Table(" Select  COUNT(name)  " & _
+                             "FROM dbo.sysobjects  " & _
+                             "WHERE   id = OBJECT_ID(N'" & strPackage.Replace("'", "''") & "')  " & _
+                            "AND OBJECTPROPERTY(id, N'IsProcedure') = 0 ").Rows(0)(0) > 0 Then
+                            Dim Parameter() As String = strFunc.Split(",")
+                            Dim strParam As String = ""
+                            For l As Integer = 0 To UBound(Parameter)
+                                strFunc = Parameter(l).ToString.Trim
+                                ' A quoted argument is passed on as a string literal with inner quotes
+                                ' doubled. Every unquoted argument is replaced by ID, whatever its
+                                ' text. With ID 42, "'A', x" becomes 'A',42.
+                                If Left(strFunc, 1) = "'" And Right(strFunc, 1) = "'" Then
+                                    strFunc = Mid(strFunc, 2, strFunc.Length - 2)
+                                    strParam &= IIf(strParam = "", "", ",") & "'" & strFunc.Replace("'", "''") & "'"
+                                Else
+                                    strParam &= IIf(strParam = "", "", ",") & ID
+                                End If
+                            Next
+                            Try
+                                strFunc = C_Data.Table(" SELECT " & strPackage & "(" & strParam & ")").Rows(0)(0).ToString
+                            Catch ex As Exception
+                                ' A failing call writes the error text into the document instead of
+                                ' stopping the loop.
+                                strFunc = "Fehler!!!"
+                            End Try
+                        Else
+                            strFunc = "[Ergebnis ist nicht definiert$]"
+                        End If
+                    Else
+                        ' Without a function call, the placeholder is replaced by the stored long
+                        ' text.
+                        strFunc = TB.Rows(i).Item("LANG").ToString
+                    End If
+                    ' ReplaceAll replaces every occurrence of the placeholder, not just the first.
+                    rtf.Document.ReplaceAll(TB.Rows(i).Item("KURZ").ToString, strFunc, DevExpress.XtraRichEdit.API.Native.SearchOptions.None)
+                End If
+            Next
+            TB = Nothing
+            FillZustexfRTF = rtf.Document.GetRtfText(rtf.Document.Range)
+        End Using
     End Function
 
 End Class
