@@ -814,7 +814,7 @@ Partial Class R_AdrDemo
         Me.xrtcCountData.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:#,#}"
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.Count
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.xrtcCountData.Summary = XrSummary1
         Me.xrtcCountData.Text = "xrtcCountData"
         Me.xrtcCountData.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
