@@ -275,6 +275,7 @@ Public Class R_Angebot
 
                     ' Calculate the size of the string.
                     Dim stringSize As System.Drawing.SizeF = _f.MeasureString(.Text, f)
+                    f.Dispose()
 
                     ' Convert the string size to the width in report units, and add some margin (6 units).
                     Dim _width As Integer = CInt(Math.Ceiling(stringSize.Width * DpI) + 6)
@@ -296,6 +297,7 @@ Public Class R_Angebot
 
                     ' Calculate the size of the string.
                     Dim stringSize As System.Drawing.SizeF = _f.MeasureString(.Text, f)
+                    f.Dispose()
 
                     ' Convert the string size to the width in report units, and add some margin (6 units).
                     Dim _width As Integer = CInt(Math.Ceiling(stringSize.Width * DpI) + 6)
@@ -484,7 +486,9 @@ Public Class R_Angebot
             dt = Nothing
         End If
 
-        Return ts.Document.GetRtfText(ts.Document.Range)
+        Dim rtfResult As String = ts.Document.GetRtfText(ts.Document.Range)
+        ts.Dispose()
+        Return rtfResult
     End Function
 
 End Class
