@@ -190,6 +190,7 @@ Public Class R_Auftrag
             g.PageUnit = GraphicsUnit.Millimeter
             F = 10
         End If
+        g.Dispose()
         Select Case tblMain.Name
             Case "XrTableWarenCaption", "XrTableWaren"
                 tableArtikel_Width = tblMain.WidthF
@@ -235,6 +236,7 @@ Public Class R_Auftrag
                 Dim cellFont As Font = New Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                 ' Table padding on both sides is added to the text width.
                 Dim w As Single = g.MeasureString(cell.Text, cellFont).Width * F + tblCaption.Padding.Left + tblCaption.Padding.Right
+                cellFont.Dispose()
                 If w > 0 Then
                     If _BestColumnWidth(i) = 0 OrElse w > _BestColumnWidth(i) Then
                         _BestColumnWidth(i) = w
@@ -254,6 +256,7 @@ Public Class R_Auftrag
                 ' xrtr(0) is the caption row, so data row i uses xrtr(i + 1).
                 Dim cellFont As Font = New Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(i + 1).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                 Dim w As Single = g.MeasureString(cell.Text, cellFont).Width * F + tblMain.Padding.Left + tblMain.Padding.Right
+                cellFont.Dispose()
                 If w > 0 Then
                     If _BestColumnWidth(j) = 0 OrElse w > _BestColumnWidth(j) Then
                         _BestColumnWidth(j) = w
