@@ -56,7 +56,7 @@ Partial Class R_HAB
                                                " WHERE HAB_KOPF.ID IN (0" & safeIDs & " )")
         ' id_adr aus oberstem acl desjenigen hab herausfinden
         ' geht davon aus dass in allen hab die gleiche Adresse !!!
-        For i As Integer = dtADR.Columns.Count - 1 To 0 Step -1
+        For i As Integer = If(dtADR.Rows.Count > 0, dtADR.Columns.Count - 1, -1) To 0 Step -1
             ' Columns run ACL4 to ACL0, so this loop checks ACL0 first and falls back through ACL1
             ' to ACL4. The first non-empty ID wins, and vID_ADR stays 0 if every level is empty.
             If dtADR.Rows(0)(i).ToString <> "" Then
