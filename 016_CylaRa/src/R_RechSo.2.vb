@@ -131,12 +131,13 @@ Partial Public Class R_RechSo
         Dim strRTF1 As String
         strRTF1 = ""
         If Not bytarrRTF1 Is Nothing Then
-            Dim xrTextRTF1 As New RichEditControl
-            Dim C_R_Rech1 As New C_R_Rech
-            ' The RTF bytes are loaded into an off-screen editor, and its whole document is
-            ' exported back as RTF text.
-            C_R_Rech1.FillZustexfRTF(CInt(IdRech), xrTextRTF1, bytarrRTF1, True)
-            strRTF1 = xrTextRTF1.Document.GetRtfText(xrTextRTF1.Document.Range)
+            Using xrTextRTF1 As New RichEditControl
+                Dim C_R_Rech1 As New C_R_Rech
+                ' The RTF bytes are loaded into an off-screen editor, and its whole document is
+                ' exported back as RTF text.
+                C_R_Rech1.FillZustexfRTF(CInt(IdRech), xrTextRTF1, bytarrRTF1, True)
+                strRTF1 = xrTextRTF1.Document.GetRtfText(xrTextRTF1.Document.Range)
+            End Using
         End If
         dr.Item("ZUS_TEXT_1") = strRTF1
 
@@ -149,10 +150,11 @@ Partial Public Class R_RechSo
         Dim strRTF2 As String
         strRTF2 = ""
         If Not bytarrRTF2 Is Nothing Then
-            Dim xrTextRTF2 As New RichEditControl
-            Dim C_R_Rech1 As New C_R_Rech
-            C_R_Rech1.FillZustexfRTF(CInt(IdRech), xrTextRTF2, bytarrRTF2, True)
-            strRTF2 = xrTextRTF2.Document.GetRtfText(xrTextRTF2.Document.Range)
+            Using xrTextRTF2 As New RichEditControl
+                Dim C_R_Rech1 As New C_R_Rech
+                C_R_Rech1.FillZustexfRTF(CInt(IdRech), xrTextRTF2, bytarrRTF2, True)
+                strRTF2 = xrTextRTF2.Document.GetRtfText(xrTextRTF2.Document.Range)
+            End Using
         End If
         dr.Item("ZUS_TEXT_2") = strRTF2
 
@@ -190,10 +192,11 @@ Partial Public Class R_RechSo
         If bytarrRTF1 Is Nothing Then
             xrrtZustext1.Rtf = ""
         Else
-            Dim xrTextRTF1 As New RichEditControl
-            Dim C_R_Rech1 As New C_R_Rech
-            C_R_Rech1.FillZustexfRTF(id, xrTextRTF1, bytarrRTF1, True)
-            Me.xrrtZustext1.Rtf = xrTextRTF1.Document.GetRtfText(xrTextRTF1.Document.Range)
+            Using xrTextRTF1 As New RichEditControl
+                Dim C_R_Rech1 As New C_R_Rech
+                C_R_Rech1.FillZustexfRTF(id, xrTextRTF1, bytarrRTF1, True)
+                Me.xrrtZustext1.Rtf = xrTextRTF1.Document.GetRtfText(xrTextRTF1.Document.Range)
+            End Using
         End If
 
         Dim bytarrRTF2 As Byte()
@@ -203,10 +206,11 @@ Partial Public Class R_RechSo
         If bytarrRTF2 Is Nothing Then
             Me.xrrtZustext2.Rtf = ""
         Else
-            Dim xrTextRTF2 As New RichEditControl
-            Dim C_R_Rech2 As New C_R_Rech
-            C_R_Rech2.FillZustexfRTF(id, xrTextRTF2, bytarrRTF2, True)
-            Me.xrrtZustext2.Rtf = xrTextRTF2.Document.GetRtfText(xrTextRTF2.Document.Range)
+            Using xrTextRTF2 As New RichEditControl
+                Dim C_R_Rech2 As New C_R_Rech
+                C_R_Rech2.FillZustexfRTF(id, xrTextRTF2, bytarrRTF2, True)
+                Me.xrrtZustext2.Rtf = xrTextRTF2.Document.GetRtfText(xrTextRTF2.Document.Range)
+            End Using
         End If
     End Sub
 
