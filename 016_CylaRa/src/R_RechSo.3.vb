@@ -146,6 +146,7 @@ Partial Public Class R_RechSo : Inherits DevExpress.XtraReports.UI.XtraReport
 		Else
 			fastgraph.PageUnit = GraphicsUnit.Millimeter
 		End If
+		fastgraph.Dispose()
 		Select Case tblMain.Name
 			Case "XrTableHolzCaption", "XrTableHolz"
 				' Width and location are stored before AdjustSize runs. GetBestColumnWidth reads
@@ -196,7 +197,7 @@ Partial Public Class R_RechSo : Inherits DevExpress.XtraReports.UI.XtraReport
 
 	Private Function GetBestColumnWidth(ByVal tblMain As XRTable, ByVal tblCaption As XRTable, ByVal xrtr() As XRTableRow, ByVal FixCols As Integer) As Single()
 		Dim maxColumnCount As Integer = (From s As XRTableRow In tblMain.Rows
-										 Where s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG"
+										 Where s.Tag Is Nothing OrElse s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG"
 										Select s.Cells.Count).Max()
 		Dim width(maxColumnCount - 1) As Single
 		Dim dpiX As Integer
@@ -215,6 +216,7 @@ Partial Public Class R_RechSo : Inherits DevExpress.XtraReports.UI.XtraReport
 				Dim cell As XRTableCell = tblCaption.Rows(0).Cells.Item(i)
 				Dim fnt As New System.Drawing.Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold, System.Drawing.FontStyle.Bold, System.Drawing.FontStyle.Regular))
 				Dim size As SizeF = fastgraph.MeasureString(cell.Text, fnt)
+				fnt.Dispose()
 				' MeasureString returns inches or millimetres, following PageUnit. dpiX turns that
 				' into report units, so 0.5 inch becomes 50 hundredths plus padding.
 				Dim w As Single = size.Width * dpiX + tblCaption.Padding.Left + tblCaption.Padding.Right
@@ -238,6 +240,7 @@ Partial Public Class R_RechSo : Inherits DevExpress.XtraReports.UI.XtraReport
 				' caption, so row index reads its bold flag from xrtr(index + 1).
 				Dim fnt As New System.Drawing.Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(index + 1).Font.Bold, System.Drawing.FontStyle.Bold, System.Drawing.FontStyle.Regular))
 				Dim size As SizeF = fastgraph.MeasureString(cell.Text, fnt)
+				fnt.Dispose()
 				Dim w As Single = size.Width * dpiX + tblMain.Padding.Left + tblMain.Padding.Right
 				If w > 0 Then
 					If width(i) = 0 OrElse w > width(i) Then
