@@ -22,6 +22,7 @@ Partial Class R_StehDM
         Dim XrSummary22 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
         Dim XrSummary23 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
         Dim XrSummary24 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
+        Dim XrSummary25 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
         Me.XrTableCell168.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([STUFE_3_STUCK])")})
         Me.XrTableCell168.Name = "XrTableCell168"
         Me.XrTableCell168.StylePriority.UseBorders = False
@@ -54,9 +55,11 @@ Partial Class R_StehDM
         Me.XrTableCell171.Weight = 0.63930774827891125R
         Me.XrTableCell171.WordWrap = False
         Me.XrTableCell172.Borders = DevExpress.XtraPrinting.BorderSide.Left
-        Me.XrTableCell172.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[STUFE_5_STUCK]")})
+        Me.XrTableCell172.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([STUFE_5_STUCK])")})
         Me.XrTableCell172.Name = "XrTableCell172"
         Me.XrTableCell172.StylePriority.UseBorders = False
+        XrSummary25.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        Me.XrTableCell172.Summary = XrSummary25
         Me.XrTableCell172.Weight = 0.36069225172108865R
         Me.XrTableCell172.WordWrap = False
         Me.XrTableCell173.Borders = DevExpress.XtraPrinting.BorderSide.Left
