@@ -437,7 +437,7 @@ Partial Public Class R_StehDM
         Me.XrTableCell259.Borders = CType(9, DevExpress.XtraPrinting.BorderSide)
         Me.XrTableCell259.Name = "XrTableCell259"
         Me.XrTableCell259.StylePriority.UseBorders = False
-        Me.XrTableCell259.Text = "95 cm"
+        Me.XrTableCell259.Text = "94 cm"
         Me.XrTableCell259.Weight = 1.0R
         '
         'XrTableCell260
