@@ -79,7 +79,7 @@ Partial Public Class R_StehSTKL
         ' example, with ACL0 empty, ACL1 = 17 and ACL3 = 5, the address 17 is chosen. Reordering
         ' the SELECT list changes which address is used.
         For ind = tDtACL.Columns.Count - 1 To 0 Step -1
-            If tDtACL.Rows(0).Item(ind).ToString <> "" Then
+            If tDtACL.Rows.Count > 0 AndAlso tDtACL.Rows(0).Item(ind).ToString <> "" Then
                 tnid = tDtACL.Rows(0).Item(ind).ToString
                 Exit For
             End If
