@@ -96,7 +96,7 @@ Partial Public Class R_WPV01
         ' Columns run ACL4 to ACL0, so the backwards loop tries ACL0 first and falls back level by
         ' level until a non-empty address is found. Only the first row is read, so with several
         ' headers the first returned row decides the address.
-        For y As Integer = dt.Columns.Count - 1 To 0 Step -1
+        For y As Integer = If(dt.Rows.Count > 0, dt.Columns.Count - 1, -1) To 0 Step -1
             If dt.Rows(0)(y).ToString <> "" Then
                 ' If every level is empty, ID_Adr stays 0, and "0" is passed on to the client
                 ' address query.
