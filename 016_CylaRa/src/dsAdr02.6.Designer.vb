@@ -289,7 +289,7 @@ Partial Public Class dsAdr02
         Public Property GUID() As System.Guid
             Get
                 Dim value As Object = Me(Me.tablewfp_REP_ADR_SEL.GUIDColumn)
-                If (value Is Nothing) Then
+                If (value Is Nothing) OrElse Global.System.Convert.IsDBNull(value) Then
                     Return CType(Nothing,Global.System.Guid)
                 Else
                     Return CType(value,Global.System.Guid)
