@@ -224,6 +224,11 @@ Namespace dsWPV01TableAdapters
         End Property
         
         Public Overloads Sub FillByWhere(ByVal WhereExp As String)
+            Dim whereIdx As Integer = Me.CommandCollection(0).CommandText.IndexOf(" WHERE WPV_KOPF.ID")
+            If whereIdx >= 0 Then
+                Me.CommandCollection(0).CommandText = Me.CommandCollection(0).CommandText.Substring(0, whereIdx)
+                Me.CommandCollection(0).Parameters.Clear()
+            End If
             Dim idValues() As String = WhereExp.Split(","c)
             Dim paramNames(idValues.Length - 1) As String
             For i As Integer = 0 To idValues.Length - 1
