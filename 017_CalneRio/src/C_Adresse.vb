@@ -1,9 +1,9 @@
 Public Class C_Adresse
-    Private ReadOnly adr As Modul
+    Private adr As Modul
 
     Public Sub New()
 
-        ' Built once; every ADR read returns this same instance.
+        ' Built here; ADR reads return this instance until it is replaced through the indexer.
         adr = New Modul("ADR")
     End Sub
     Public Enum aaa
@@ -54,7 +54,7 @@ Public Class C_Adresse
             End Select
         End Get
         Set(ByVal value As Modul)
-            Items(Name) = value
+            If Name = aaa.ADR Then adr = value
         End Set
     End Property
 #End Region
