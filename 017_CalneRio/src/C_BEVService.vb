@@ -82,6 +82,7 @@ End Property
     'Import der Grundstücksdaten aus der ZIP-Datei
     Public Sub New(ID_KOPF As Integer, strPathVerzeichnisZip As String, strPathKatastralmappeZip As String)
         _IdBevAbfragenKopf = ID_KOPF
+        _bolIsValid = True
         Try
             'temporäres Verzeichnis erstellen
             _resultDirectroryPath = IO.Path.Combine(C_SharedData.WindowsTempPath, "BEV_IMP_" & DateTime.Now.ToString("yyyyMMdd_HHmmss"))
@@ -289,11 +290,11 @@ End Property
 
 
             Dim GEO_POSITION_ORIG As Integer = C_Data.Table("INSERT INTO GEO_POSITION_ORIG  ( GEO ,DATUM,DATUM_ANDERUNG,ID_USERS,ID_USERS_ANDERUNG,ID_ACL)" &
-                            " VALUES (  geometry::STGeomFromText('" & Replace(listBEV_Data(i).GEOMETRY_ORIG, "'", "''") & "', " & GeoData.sourceEPSG & ") , GETDATE() , GETDATE() ," & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & C_SharedData.ID_ACL & ")  SELECT IDENT_CURRENT('GEO_POSITION_ORIG') ").Rows(0)(0)
+                            " VALUES (  geometry::STGeomFromText('" & Replace(listBEV_Data(i).GEOMETRY_ORIG, "'", "''") & "', " & GeoData.sourceEPSG & ") , GETDATE() , GETDATE() ," & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & C_SharedData.ID_ACL & ")  SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
             Dim GEO_POSITION As Integer = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,ID_GEO_POSITION_ORIG  ,GEO) " &
                              " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & GEO_POSITION_ORIG & "," & listBEV_Data(i).SQL_GEOMETRY & ") " &
-                             " SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                             " SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
             C_Data.ExecuteSQL("INSERT INTO BEV_ABFRAGEN  ( ID_BEV_ABFRAGEN_KOPF, ID_GEO_POSITION, DATUM_IMPORTIERT , KATASTRALGEMEINDE, EINLAGEZAHL ,KG_EZ,GRUNDST_NR,NUTZUNG,ZAEHLER,NENNER,TITEL,NACHNAME,VORNAME,TITEL_NACH,DATUM_GEBURT,VERTRETUNG,JURISTISCH,BEZEICHNUNG ,ADRESSE ,FLAECHE ) " &
                                                           " VALUES ( " & _IdBevAbfragenKopf & "," & GEO_POSITION & ", GETDATE(), " &
@@ -376,6 +377,14 @@ End Property
 
     End Function
 
+    Private Shared Sub CloseClient(client As BEVWSDL.SwsServiceClient)
+        Try
+            client.Close()
+        Catch
+            client.Abort()
+        End Try
+    End Sub
+
     Private Function bevGetPreview(bevServiceAdress As String, bevXCoord As Double, bevYCoord As Double, bevRadius As Integer, bevZert As String, bevZertPass As String) As Byte()
 
         Dim cert As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(bevZert, bevZertPass)
@@ -426,6 +435,7 @@ End Property
         End Try
 
         Dim client As BEVWSDL.SwsServiceClient = getClient(bevServiceAdress, cert)
+        Try
 
         ' Setup the X and Y coordinates of the Geo Point
         myGeoPoint.x = New Nullable(Of Double)(bevXCoord)
@@ -566,6 +576,9 @@ End Property
         End Try
         Return resultImage
 
+        Finally
+            CloseClient(client)
+        End Try
     End Function
 
     Private Function bevGetPrice(bevServiceAdress As String, bevXCoord As Double, bevYCoord As Double, bevRadius As Integer, bevZert As String, bevZertPass As String) As Double
@@ -614,6 +627,7 @@ End Property
         End Try
 
         Dim client As BEVWSDL.SwsServiceClient = getClient(bevServiceAdress, cert)
+        Try
 
         Dim piResult As Integer
 
@@ -774,6 +788,9 @@ End Property
 
         Return myOrder.totalnetprice
 
+        Finally
+            CloseClient(client)
+        End Try
     End Function
 
 
@@ -825,6 +842,7 @@ End Property
         End Try
 
         Dim client As BEVWSDL.SwsServiceClient = getClient(bevServiceAdress, cert1)
+        Try
 
         ' Setup the X and Y coordinates of the Geo Point
         myGeoPoint.x = New Nullable(Of Double)(bevXCoord)
@@ -1052,6 +1070,9 @@ End Property
 
         End Try
 
+        Finally
+            CloseClient(client)
+        End Try
     End Sub
 
     Private Shared Sub DownloadFile(url As String, savePath As String)
