@@ -52,11 +52,11 @@ Public Class C_BraleRel
             Dim proxy As IClientChannel = client
 
             Try
-                Dim result As String = client.getGallebexApiKey(userName, password, "1.1.1.1", appVersion)
+                Dim result As String = client.getGallebexApiKey(userName, password, appVersion, "1.1.1.1")
                 ' Close is only called on success; a faulted channel throws on Close, so each
                 ' error path uses Abort before rethrowing.
                 proxy.Close()
-                Return result
+                Return Not String.IsNullOrEmpty(result)
             Catch ex As FaultException
                 proxy.Abort()
                 Throw
@@ -86,7 +86,9 @@ Public Class C_BraleRel
         Dim xmla As String = XDocument.Load("C:\Users\testuser\Downloads\Geo_Tracking_GPX_1.gpx").ToString
         Try
             Dim results As BraleRel.GpxUploadDataResponse = myService.GpxUploadData(New BraleRel.GpxUploadDataRequest(userName, password, deviceID, appVersion, xmla))
+            myService.Close()
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             ' If GetService returned Nothing, the call above throws and that error is reported
             ' here as well.
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
@@ -109,8 +111,9 @@ Public Class C_BraleRel
             myService.getMRNGHabDel(New BraleRel.getMRNGHabDelRequest(userName, password, XDocument.Load("C:\Users\testuser\Downloads\example_MRNG_HAB_DEL.xml").ToString))
             ' This call only runs if the first one succeeded.
             myService.postMRNGPolterPicture(New BraleRel.postMRNGPolterPictureRequest(userName, password, XDocument.Load("C:\Users\testuser\Downloads\example_MRNG_POLTER_PICTURE.xml").ToString))
-
+            myService.Close()
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
             Return False
         End Try
@@ -133,20 +136,27 @@ Public Class C_BraleRel
 
             Dim result As BraleRel.getConfigResponse = Nothing
             result = myService.getConfig(request)
+            myService.Close()
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
             Return False
         End Try
+        Return True
 
     End Function
     Public Function CheckServiceTest()
 
+        Dim myService As BraleRel.ServiceClient = Nothing
         Try
-            Dim myService = GetService()
+            myService = GetService()
             Dim request As BraleRel.CheckServiceRequest = New BraleRel.CheckServiceRequest()
             Dim result As BraleRel.CheckServiceResponse = myService.CheckService(request)
+            myService.Close()
+            Return True
         Catch ex As Exception
-
+            If myService IsNot Nothing Then myService.Abort()
+            Return False
         End Try
 
     End Function
@@ -173,11 +183,13 @@ Public Class C_BraleRel
             ' just fetched.
             content = XDocument.Load("C:\Users\testuser\Downloads\JALVEVIA_VERTRAGE_TEST.xml").ToString
             myService.postVertrag(New BraleRel.postVertragRequest(userName, password, deviceID, content, appVersion))
-
+            myService.Close()
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
             Return False
         End Try
+        Return True
 
     End Function
 
@@ -201,11 +213,13 @@ Public Class C_BraleRel
             Dim contents As String = ""
             contents = XDocument.Load("C:\Users\testuser\Downloads\postData_11123__20260114_204845_2427_adf39611-7(1).xml").ToString
             myService.postLieferschein(New BraleRel.postLieferscheinRequest(userName, password, deviceID, contents, appVersion))
-
+            myService.Close()
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
             Return False
         End Try
+        Return True
 
     End Function
 
@@ -236,9 +250,10 @@ Public Class C_BraleRel
 
             Dim postGeoResponse As BraleRel.postOBRINOGeoObjectResponse = myService.postOBRINOGeoObject(New BraleRel.postOBRINOGeoObjectRequest(userName, password, deviceID, XDocument.Load(filename).ToString))
             Dim postGeoContent As String = postGeoResponse.postOBRINOGeoObjectResult
-
+            myService.Close()
 
         Catch ex As Exception
+            If myService IsNot Nothing Then myService.Abort()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.error, "", "")
             Return False
         End Try
@@ -298,7 +313,7 @@ Public Class C_BraleRel
             Return False
         End Try
 
-        Return False
+        Return True
     End Function
 
     Public Function GetService() As BraleRel.ServiceClient
