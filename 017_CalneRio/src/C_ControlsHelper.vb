@@ -27,7 +27,7 @@ Public Class C_ControlsHelper
     SetBaseEdit(editControl)
 
     ' Example: EditMask = "#####0.00"; MaxValueDecimal = 999999.99
-    Dim maxValueDecimal = Convert.ToDecimal(New String("9", ValueSize - ValueDecimal) & "." & New String("9", ValueDecimal))
+    Dim maxValueDecimal = Convert.ToDecimal("0" & New String("9", Math.Max(0, ValueSize - ValueDecimal)) & "." & New String("9", ValueDecimal), Globalization.CultureInfo.InvariantCulture)
 
     ' Example: ValueSize 8, ValueDecimal 2 gives "#####0.00". There is always at least one digit
     ' before the point. If there are no integer digits, the mask becomes "0.00".
