@@ -136,13 +136,13 @@ Partial Public Class C_Delete
                             ' has to match the parameter declared by wfp_T_GEO_TABELLE_DEL.
                             C_Data.ExecuteSQL("wfp_T_GEO_TABELLE_DEL", _
                                                 C_Data.ParBindInt32("pId", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             ' An error on one ID is shown and rolled back, and the loop goes on
                             ' with the next ID.
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -172,11 +172,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_FOERDER_LEISTUNGEN_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -203,11 +203,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_FOERDER_MASSNAHME_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -234,11 +234,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_UNZULASSIG_GRUND_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -265,11 +265,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_FOERDER_KATEGORIE_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -296,11 +296,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_FOERDER_LEISTUNGSBEREICH_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -327,11 +327,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_FOERDER_BEREICH_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -358,11 +358,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ZAHLART_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -390,11 +390,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_WAREN_GR_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -421,11 +421,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_GEO_TYP_RELTABLE_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -452,11 +452,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ZUSTEXTE_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -483,11 +483,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_EINST_REL_POS_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -514,11 +514,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_WAREN_EINH_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
@@ -546,11 +546,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ACL_DEL", _
                                                 C_Data.ParBindInt32("ID", IDStrings(i)))
-                            Success = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Abbruch, "", "")
                             C_Data.Rollback()
+                            Success = False
                         End Try
                     Next
                 End If
