@@ -5,8 +5,8 @@ Imports LanreTo
 
 Partial Public Class C_Delete
     Public Shared Function T_KLR_BETRIEBSNR(ByVal IDs As String) As Boolean
-        ' Returns False only when the user declines. A failed delete is reported and rolled back,
-        ' but the result stays True and the loop goes on with the next ID.
+        ' Returns False when the user declines or a delete fails. A failed delete is reported and
+        ' rolled back, and the loop goes on with the next ID.
         T_KLR_BETRIEBSNR = True
         Dim strMsg As MsgBoxResult
         Dim arr As String()
@@ -27,11 +27,11 @@ Partial Public Class C_Delete
                 Try
                     C_Data.ExecuteSQL("wfp_T_KLR_BETRIEBSNR_DEL", _
                                       C_Data.ParBindInt32("ID", arr(i)))
-                    T_KLR_BETRIEBSNR = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.ErrOk, "", "")
                     C_Data.Rollback()
+                    T_KLR_BETRIEBSNR = False
                 End Try
             Next
         End If
@@ -57,11 +57,11 @@ Partial Public Class C_Delete
                 Try
                     C_Data.ExecuteSQL("wfp_T_KLR_ERLOESGRUPPE_DEL", _
                                       C_Data.ParBindInt32("ID", arr(i)))
-                    T_KLR_ERLOESGRUPPE = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.ErrOk, "", "")
                     C_Data.Rollback()
+                    T_KLR_ERLOESGRUPPE = False
                 End Try
             Next
         End If
@@ -85,11 +85,11 @@ Partial Public Class C_Delete
             Try
                 C_Data.ExecuteSQL("wfp_TSM_KLR_SOLLSTUNDEN_DEL", _
                                   C_Data.ParBindInt32("JAHR", Jahr))
-                TSM_KLR_SOLLSTUNDEN = True
                 C_Data.Commit()
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.ErrOk, "", "")
                 C_Data.Rollback()
+                TSM_KLR_SOLLSTUNDEN = False
             End Try
         End If
     End Function
@@ -114,11 +114,11 @@ Partial Public Class C_Delete
                 Try
                     C_Data.ExecuteSQL("wfp_KAUFNR_DEL", _
                                       C_Data.ParBindInt32("ID", arr(i)))
-                    KAUFNUMMER = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.ErrOk, "", "")
                     C_Data.Rollback()
+                    KAUFNUMMER = False
                 End Try
             Next
         End If
@@ -145,11 +145,11 @@ Partial Public Class C_Delete
                 Try
                     C_Data.ExecuteSQL("wfp_GEPLANTE_AUFGABEN_DEL", _
                                       C_Data.ParBindInt32("ID", arr(i)))
-                    GEPLANTE_AUFGABEN = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.ErrOk, "", "")
                     C_Data.Rollback()
+                    GEPLANTE_AUFGABEN = False
                 End Try
             Next
         End If
@@ -205,6 +205,7 @@ Partial Public Class c_eMail
                 If mailData IsNot Nothing Then
                     RaiseEvent EmailSendet(mailData, True, "")
                     m_funRet = True
+                    dlgMailNew.Dispose()
                     Return m_funRet
                 End If
             End If
@@ -338,7 +339,7 @@ Partial Public Class c_eMail
                 olMail.SaveAs(strMsgPath, Microsoft.Office.Interop.Outlook.OlSaveAsType.olMSG)
 
                 Dim snd = New IO.FileStream(strMsgPath, IO.FileMode.Open, IO.FileAccess.Read)
-                Dim dataMsg(snd.Length) As Byte
+                Dim dataMsg(snd.Length - 1) As Byte
                 ' The whole message file is read into memory so it can be stored in the journal
                 ' and the temp file deleted.
                 snd.ReadExactly(dataMsg, 0, CInt(snd.Length))
@@ -360,7 +361,7 @@ Partial Public Class c_eMail
                         With C_Data.Table("wfp_ADR_JOURNAL_INS", {
                                           C_Data.ParBindInt32("ID_ADR", ID),
                                           C_Data.ParBindDate("TIME_FROM", DateTime.Now),
-                                          C_Data.ParBindNVarCh("BETREFF", 100, Microsoft.VisualBasic.Left(Replace(olMail.Subject, "'", "''"), 100)),
+                                          C_Data.ParBindNVarCh("BETREFF", 100, Microsoft.VisualBasic.Left(olMail.Subject, 100)),
                                           C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User),
                                           C_Data.ParBindInt32("ID_USERS_ANDERUNG", C_SharedData.ID_User),
                                           C_Data.ParBindDate("DATUM", DateTime.Now),
@@ -422,7 +423,7 @@ Partial Public Class c_eMail
             ' The .eml is read once before the loop and shared by all address rows.
             If mailValue.MailEmlFilePath <> "" AndAlso IO.File.Exists(mailValue.MailEmlFilePath) Then
                 Dim snd = New IO.FileStream(mailValue.MailEmlFilePath, IO.FileMode.Open, IO.FileAccess.Read)
-                ReDim dataEml(snd.Length)
+                ReDim dataEml(snd.Length - 1)
                 snd.ReadExactly(dataEml, 0, CInt(snd.Length))
                 snd.Close()
             End If
@@ -442,7 +443,7 @@ Partial Public Class c_eMail
                         Dim lngID As Integer = C_Data.Table("wfp_ADR_JOURNAL_INS", {
                                                             C_Data.ParBindInt32("ID_ADR", ID),
                                                             C_Data.ParBindDate("TIME_FROM", DateTime.Now),
-                                                            C_Data.ParBindNVarCh("BETREFF", 100, Left(Replace(mailValue.MailSubject, "'", "''"), 100)),
+                                                            C_Data.ParBindNVarCh("BETREFF", 100, Left(mailValue.MailSubject, 100)),
                                                             C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User),
                                                             C_Data.ParBindInt32("ID_USERS_ANDERUNG", C_SharedData.ID_User),
                                                             C_Data.ParBindDate("DATUM", DateTime.Now),
