@@ -462,9 +462,9 @@ Public Class C_EUDR
         Dim lType As New ArrayList
         Select Case geoTyp
             Case "POLYGON"
-                ' Closes the ring by repeating the first point when the first and last latitudes
+                ' Closes the ring by repeating the first point when the first and last points
                 ' differ. For example, points A,B,C become A,B,C,A.
-                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude Then
+                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude OrElse lPoints(0).Longtitude <> lPoints(lPoints.Count - 1).Longtitude Then
                     geo.Add(New GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
                 End If
                 ' Geometries use the SRID from option STANDART_SRID.
@@ -490,7 +490,7 @@ Public Class C_EUDR
             '--------------------- Geo position 
             Dim ID_GEO_POSITION As Integer
             ID_GEO_POSITION = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
-                                                " VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & ditSQL & ") SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0).Item(0)
+                                                " VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & ditSQL & ") SELECT SCOPE_IDENTITY() ").Rows(0).Item(0)
 
             'Insert into Geoobjekt
             C_Data.ExecuteSQL(" INSERT INTO EUDR_PRODUKT_PRODUZENT_GEOOBJEKT   (ID_EUDR_PRODUZENT , ID_GEO_POSITION , NAME) " & " VALUES ( " & pIDProducent & "," & ID_GEO_POSITION & ",'" & strText.Replace("'", "''") & "')")
@@ -816,7 +816,7 @@ Public Class C_EUDR
         ' batch before the wait form opens.
         Dim cntRet As Integer = C_Data.Table("SELECT ID FROM EUDR_KOPF WHERE UUID IS NULL AND ID in (" & SafeIdList(pIdsKopf) & ")").Rows.Count
         If cntRet > 0 Then
-            C_MssgBox.Meldung("FE-SE-04", ucMssgBoxTyp.Fehler)
+            LanviVo.C_MssgBox.ucMssgBox("UUID ist nicht ausgefüllt, Daten können nicht abgerufen werden$", LanviVo.ucMssgBoxTyp.Fehler)
             Return False
         End If
         Dim bRet As Boolean = False
