@@ -282,7 +282,7 @@ Partial Public Class C_FormAction
                                 Dim imgResult = ByteToImage(CType(tbCustomRibbon.Rows(indx).Item("IMG_32"), Byte()), isSvg32)
 
                                 If Not isSvg32 Then
-                                    bbiCustBtn.Glyph = DirectCast(imgResult, Image)
+                                    bbiCustBtn.LargeGlyph = DirectCast(imgResult, Image)
                                 Else
                                     bbiCustBtn.ImageOptions.SvgImage = DirectCast(imgResult, DevExpress.Utils.Svg.SvgImage)
                                 End If
@@ -545,7 +545,7 @@ Partial Public Class C_FormAction
                 If file.Exists Then
                 End If
 
-                isFileExeOrBat = file.Extension.Equals(".exe", StringComparison.CurrentCultureIgnoreCase)
+                isFileExeOrBat = file.Extension.Equals(".exe", StringComparison.CurrentCultureIgnoreCase) OrElse file.Extension.Equals(".bat", StringComparison.CurrentCultureIgnoreCase)
 
             Catch ex As Exception
 
@@ -629,7 +629,7 @@ Partial Public Class C_FormAction
 
                 If pGridview IsNot Nothing Then
                     Dim listRows = GetSelectRows(pGridview)
-                    AddOnSql = AddOnsParser(AddOnSql, listRows)
+                    AddOnSql = AddOnsParser(AddOnSql, GetSqlEscapedRows(listRows))
                 End If
 
 
@@ -673,6 +673,27 @@ Partial Public Class C_FormAction
             listRows.Add(gv.GetDataRow(iRow))
         Next
         Return listRows
+    End Function
+
+    Private Shared Function GetSqlEscapedRows(ListOfRow As List(Of DataRow)) As List(Of DataRow)
+        If ListOfRow.Count = 0 OrElse ListOfRow(0) Is Nothing Then Return ListOfRow
+        Dim tbEscaped As New DataTable()
+        For Each col As DataColumn In ListOfRow(0).Table.Columns
+            tbEscaped.Columns.Add(col.ColumnName, GetType(String))
+        Next
+        Dim escapedRows As New List(Of DataRow)
+        For Each row In ListOfRow
+            Dim escapedRow As DataRow = Nothing
+            If row IsNot Nothing Then
+                escapedRow = tbEscaped.NewRow()
+                For Each col As DataColumn In tbEscaped.Columns
+                    escapedRow(col.ColumnName) = row(col.ColumnName).ToString.Replace("'", "''")
+                Next
+                tbEscaped.Rows.Add(escapedRow)
+            End If
+            escapedRows.Add(escapedRow)
+        Next
+        Return escapedRows
     End Function
 
     Public Shared Function AddOnsParser(textParse As String, ListOfRow As List(Of DataRow)) As String
@@ -1204,7 +1225,7 @@ Partial Public Class C_FormAction
             ElseIf objType.GetProperty("Caption") IsNot Nothing Then
                 ctrlCaption = obj.Caption
             ElseIf objType.GetProperty("ValueCaption") IsNot Nothing Then
-                ctrlCaption = obj.Caption
+                ctrlCaption = obj.ValueCaption
             End If
         Catch ex As Exception
             'Nothin to do

@@ -46,6 +46,8 @@ namespace DevExpress.XtraBars
         public BarShortcut ItemShortcut { get; set; }
         /// <summary>The item's image (ImageOptions.Image).</summary>
         public System.Drawing.Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
+        /// <summary>The item's large image (ImageOptions.LargeImage).</summary>
+        public System.Drawing.Image LargeGlyph { get => ImageOptions.LargeImage; set => ImageOptions.LargeImage = value; }
         /// <summary>The tool strip item that shows this item and raises its ItemClick (an item with a menu: the menu's
         /// entries raise theirs).</summary>
         internal ToolStripItem Strip
