@@ -64,7 +64,7 @@ Public Class C_History
                 End If
                 ' One HISTORY entry is created per call, even if no ID in the list turns out
                 ' to be valid.
-                Sql = String.Format("INSERT INTO HISTORY (ACTION_TYP,ID_USERS) VALUES ('{0}',{1}) SELECT IDENT_CURRENT('HISTORY')", Replace(ACTION_TYP, "'", "''"), LanviVo.C_SharedData.ID_User)
+                Sql = String.Format("INSERT INTO HISTORY (ACTION_TYP,ID_USERS) VALUES ('{0}',{1}) SELECT SCOPE_IDENTITY()", Replace(ACTION_TYP, "'", "''"), LanviVo.C_SharedData.ID_User)
                 ID_History = DorlaVex.C_Data.Table(Sql).Rows(0)(0)
                 For i = 0 To UBound(UbReturn)
                     Dim ID_Orig As Integer
