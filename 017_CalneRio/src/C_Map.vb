@@ -63,10 +63,10 @@ Public Class C_Map
         Dim res = From qgis In xDoc.Elements("qgis")
 
         If dt.Rows.Count > 0 Then
-            res.<mapcanvas>.<extent>.<xmin>.Value = IIf(dt.Rows(0).Item("xmin").ToString = "", res.<mapcanvas>.<extent>.<xmin>.Value, dt.Rows(0).Item("xmin").ToString)
-            res.<mapcanvas>.<extent>.<ymin>.Value = IIf(dt.Rows(0).Item("ymin").ToString = "", res.<mapcanvas>.<extent>.<ymin>.Value, dt.Rows(0).Item("ymin").ToString)
-            res.<mapcanvas>.<extent>.<xmax>.Value = IIf(dt.Rows(0).Item("xmax").ToString = "", res.<mapcanvas>.<extent>.<xmax>.Value, dt.Rows(0).Item("xmax").ToString)
-            res.<mapcanvas>.<extent>.<ymax>.Value = IIf(dt.Rows(0).Item("ymax").ToString = "", res.<mapcanvas>.<extent>.<ymax>.Value, dt.Rows(0).Item("ymax").ToString)
+            res.<mapcanvas>.<extent>.<xmin>.Value = IIf(dt.Rows(0).Item("xmin").ToString = "", res.<mapcanvas>.<extent>.<xmin>.Value, Convert.ToString(dt.Rows(0).Item("xmin"), Globalization.CultureInfo.InvariantCulture))
+            res.<mapcanvas>.<extent>.<ymin>.Value = IIf(dt.Rows(0).Item("ymin").ToString = "", res.<mapcanvas>.<extent>.<ymin>.Value, Convert.ToString(dt.Rows(0).Item("ymin"), Globalization.CultureInfo.InvariantCulture))
+            res.<mapcanvas>.<extent>.<xmax>.Value = IIf(dt.Rows(0).Item("xmax").ToString = "", res.<mapcanvas>.<extent>.<xmax>.Value, Convert.ToString(dt.Rows(0).Item("xmax"), Globalization.CultureInfo.InvariantCulture))
+            res.<mapcanvas>.<extent>.<ymax>.Value = IIf(dt.Rows(0).Item("ymax").ToString = "", res.<mapcanvas>.<extent>.<ymax>.Value, Convert.ToString(dt.Rows(0).Item("ymax"), Globalization.CultureInfo.InvariantCulture))
         End If
 
         'Definition Filterlayer vorbereiten
@@ -111,7 +111,7 @@ Public Class C_Map
                         If InStr(res4(0).Attribute("action").Value, "ID_GEO_POSITION=[%ID%]") > 0 Then
                             res4(0).Attribute("action").Value = System.IO.Path.Combine(c_format.PathEnviroVariables(C_Optionen.GetText("OBNEZO_GIS")), "WfpNGgis.exe") & " "" ID_GEO_POSITION=[%""ID""%]|ID_USERS=" & C_SharedData.ID_User & "|ID_ACL=" & C_SharedData.ID_ACL & "|ID_WPV_KOPF=" & ID_WPV & "|ID_ADR=" & ID_ADR & "|CONN_STR=" & C_ConnStr.ConnStrObneZo("Map") & """"
                         Else
-                            res4(0).Attribute("action").Value = System.IO.Path.Combine(C_Optionen.GetText("OBNEZO_GIS"), "WfpNGgis.exe") & " "" ID_GEO_POSITION=[%""ID_GEO_POSITION""%]|ID_USERS=[%ID_USERS%]|ID_ACL=[%ID_ACL%]|ID_WPV_KOPF=[%ID_WPV_KOPF%]|ID_ADR=[%ID_ADR%]|CONN_STR=" & C_ConnStr.ConnStrObneZo("Map") & """"
+                            res4(0).Attribute("action").Value = System.IO.Path.Combine(c_format.PathEnviroVariables(C_Optionen.GetText("OBNEZO_GIS")), "WfpNGgis.exe") & " "" ID_GEO_POSITION=[%""ID_GEO_POSITION""%]|ID_USERS=[%ID_USERS%]|ID_ACL=[%ID_ACL%]|ID_WPV_KOPF=[%ID_WPV_KOPF%]|ID_ADR=[%ID_ADR%]|CONN_STR=" & C_ConnStr.ConnStrObneZo("Map") & """"
                         End If
                     End If
                 End If
@@ -169,7 +169,7 @@ Public Class C_Map
                 client.Timeout = TimeSpan.FromMilliseconds(client.Timeout.TotalMilliseconds * 3)
                 client.DefaultRequestHeaders.ConnectionClose = False
 
-                Dim result As Net.Http.HttpResponseMessage = client.GetAsync(url).Result
+                Dim result As Net.Http.HttpResponseMessage = client.GetAsync(url).GetAwaiter().GetResult()
 
                 If result.IsSuccessStatusCode Then
 
@@ -896,7 +896,7 @@ Public Class C_Map
 
     Public Shared Function TransformCoordinateToWGS84(strLat As String, strLng As String, strSrid As String) As GalleZa.C_CoordWGS84
         Dim _CoordWGS84 As New GalleZa.C_CoordWGS84("", "")
-        If Not (strLat = "0" Or strLng = "0") AndAlso (strLat <> "" Or strLng <> "") Then
+        If Not (strLat = "0" Or strLng = "0") AndAlso (strLat <> "" AndAlso strLng <> "") Then
             Dim ptGeoData As New GalleZa.C_GeoData(C_AppSettings.GetAppSettings(Of Integer)("STANDART_SRID"))
             Dim ptGeo As GalleZa.GeoPoint = ptGeoData.ConvertToWGS84(New GalleZa.GeoPoint(strLat, strLng), CInt(strSrid))
             If ptGeo.IsEmpty = False Then
@@ -1158,9 +1158,10 @@ Public Class C_Map
         End If
         poSet = Nothing
     End Sub
+    Private Shared ReadOnly ActiveLineStroke As New Pen(Color.FromArgb(144, Color.Green), 7)
     Public Shared Sub SetLineAppearance(ByRef _route As GMap.NET.WindowsForms.GMapRoute, IsActive As Boolean)
         If IsActive Then
-            _route.Stroke = New Pen(Color.FromArgb(144, Color.Green), 7)
+            _route.Stroke = ActiveLineStroke
         Else
             _route.Stroke = GMap.NET.WindowsForms.GMapRoute.DefaultStroke
         End If
@@ -1357,7 +1358,7 @@ Public Class C_Map
 
             If GeoPosID_ignore <> "" Then 'Alle Objekte der gegebenen ID entfernen
                 For js = newOverlay.Routes.Count - 1 To 0 Step -1
-                    If CType(newOverlay.Routes(js).Tag, ZenroRa.GeoTag).ID_GEO_POSITION = GeoPosID_ignore Then
+                    If CType(newOverlay.Routes(js).Tag, ZenroRa.GeoTag).ID_GEO_POSITION = GeoPosID_ignore OrElse CType(newOverlay.Routes(js).Tag, ZenroRa.GeoTag).ID_GEO_POSITION.StartsWith(GeoPosID_ignore & "_", StringComparison.Ordinal) Then
                         newOverlay.Routes.Remove(newOverlay.Routes(js))
                     End If
                 Next
