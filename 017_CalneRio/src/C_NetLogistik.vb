@@ -68,6 +68,7 @@ Public Class C_NetLogistik
         Return ValidConnection(True)
     End Function
     Public Function ValidConnection(bolCheckLogin As Boolean) As Boolean
+        _bolIsValid = True
         If _strServiceUrl = "" Then
             C_MssgBox.Meldung("FE-WS-02{WfpNetServiceWCF}", ucMssgBoxTyp.Fehler)
 
@@ -119,6 +120,9 @@ Public Class C_NetLogistik
                 End If
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-G1-14{" & ex.Message & "}", ucMssgBoxTyp.Fehler)
+                If File.Exists(strWEBFIRMA_Path) Then
+                    File.Delete(strWEBFIRMA_Path)
+                End If
                 Return Nothing
             End Try
 
@@ -535,6 +539,7 @@ Public Class C_NetLogistik
         Catch ex As Exception
             ValvaLia.WaitCursor.Close()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.Fehler) '"Fertigmeldungsfehler: " & ex.ToString)
+            CloseClient(Client)
             Return False
         End Try
         'Hier werden alle zugelassenen Parzellen der Fertigmeldungen in die Datenbank eingetragen
@@ -552,8 +557,16 @@ Public Class C_NetLogistik
             If dt_VERTRAG.Rows.Count > 0 Then
                 ds_Adr.Tables.Add(dt_VERTRAG)
             End If
-            Client.Tabellen(New WfpNetServiceWCF.TabellenRequest(UserName, UserPsw, "", "ID_WEBFIRMA", WEBFIRMA_ID, "", ConvertDataSetToArrayOfXElement(ds_Adr)))
+            Try
+                Dim ds_err As DataSet = ConvertArrayOfXElementToDataSet(Client.Tabellen(New WfpNetServiceWCF.TabellenRequest(UserName, UserPsw, "", "ID_WEBFIRMA", WEBFIRMA_ID, "", ConvertDataSetToArrayOfXElement(ds_Adr))).TabellenResult)
+                If ds_err.Tables.Contains("ERRORS") AndAlso ds_err.Tables("ERRORS").Rows.Count > 0 Then
+                    errorMsg = ds_err.Tables("ERRORS").Rows(0)("LONG").ToString
+                End If
+            Catch ex As Exception
+                errorMsg = ex.Message
+            End Try
         End If
+        CloseClient(Client)
 
         If errorMsg = "" Then
             C_MssgBox.Meldung("IN-GL-49{" & vbCrLf &
@@ -618,11 +631,14 @@ Public Class C_NetLogistik
             ds_update.Tables.Add(dt_update)
         End If
         WaitCursor.Show(parentFrm)
+        Dim Client As ServiceClient = Nothing
         Try
             Dim ds_err As DataSet
-            ds_err = ConvertArrayOfXElementToDataSet(GetNLService.Tabellen(
+            Client = GetNLService()
+            ds_err = ConvertArrayOfXElementToDataSet(Client.Tabellen(
                                             New WfpNetServiceWCF.TabellenRequest(UserName, UserPsw, "", "ID_WEBFIRMA", WEBFIRMA_ID, "",
                                                 ConvertDataSetToArrayOfXElement(ds_update))).TabellenResult)
+            CloseClient(Client)
 
             ValvaLia.WaitCursor.Close()
             If ds_err.Tables("ERRORS").Rows.Count = 0 Then
@@ -636,6 +652,7 @@ Public Class C_NetLogistik
         Catch ex As Exception
             ValvaLia.WaitCursor.Close()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.Fehler) '"Fertigmeldungsfehler: " & ex.ToString)
+            CloseClient(Client)
             Return False
         End Try
         Return True
@@ -668,7 +685,7 @@ Public Class C_NetLogistik
              " SELECT  BM_KOPF.ID,  POLTER.ID  " &
               " FROM BM_KOPF  LEFT JOIN POLTER On POLTER.GUID = '" & Replace(lPolterGUID(n_c), "'", "''") & "'" &
               " WHERE BM_KOPF.GUID ='" & Replace(strBM_GUID, "'", "''") & "' " &
-               " SELECT IDENT_CURRENT('NL_BEREITSTELLUNG_POLTER') ").Rows(0).Item(0)
+               " SELECT ISNULL(SCOPE_IDENTITY(), 0) ").Rows(0).Item(0)
             If idFertigmeldung_NL <> "" AndAlso lPolter_ID.ContainsKey(lPolterGUID(n_c)) Then
                 ExecuteSQL(" UPDATE NL_BEREITSTELLUNG_POLTER SET " &
                 " NL_FERTIGMELDUNG_ID = " & idFertigmeldung_NL & ", " &
@@ -959,10 +976,13 @@ Public Class C_NetLogistik
         SplashScreenManager.Default.SetWaitFormCaption("Bitte warten ... ")
         SplashScreenManager.Default.SetWaitFormDescription(String.Format("Dateninitialisierung..."))
         Dim ds_Ret As DataSet
+        Dim Client As ServiceClient = Nothing
         Try
-
-            ds_Ret = ConvertArrayOfXElementToDataSet(GetNLService.SelectSQL(New WfpNetServiceWCF.SelectSQLRequest(strSQL, "sens")).SelectSQLResult)
+            Client = GetNLService()
+            ds_Ret = ConvertArrayOfXElementToDataSet(Client.SelectSQL(New WfpNetServiceWCF.SelectSQLRequest(strSQL, "sens")).SelectSQLResult)
+            CloseClient(Client)
         Catch ex As Exception
+            CloseClient(Client)
             SplashScreenManager.CloseForm(False)
             C_MssgBox.ucMssgBox("WfpNetServiceWcf Verbingung-Fehler: " & ex.Message, ucMssgBoxTyp.Fehler)
             Return Nothing
@@ -994,6 +1014,14 @@ Public Class C_NetLogistik
         dt = Nothing
         Return geoPtRet
     End Function
+    Private Shared Sub CloseClient(client As ServiceClient)
+        If client Is Nothing Then Return
+        Try
+            client.Close()
+        Catch ex As Exception
+            client.Abort()
+        End Try
+    End Sub
     Private Shared Function ReadServiceReturValue(strRetValue As String) As String
         Dim strRet As String = ""
 

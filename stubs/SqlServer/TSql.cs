@@ -160,8 +160,9 @@ namespace Microsoft.Data.SqlClient
             if (declared.Success) s = Regex.Replace(declared.Groups[3].Value, "@" + declared.Groups[1].Value + @"\b", "(SELECT " + declared.Groups[2].Value + ")");
             s = Regex.Replace(s, @"\[([^\]]*)\]", "\"$1\"");
             s = Regex.Replace(s, @"@@IDENTITY\b|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", I);
-            // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T'): two statements; the last value that T's identity gave.
-            s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+IDENT_CURRENT\\b)", "$1; $2", I);
+            // INSERT ... VALUES (...) (or ... SELECT ... WHERE ...) SELECT IDENT_CURRENT('T') (or SCOPE_IDENTITY(), bare or in ISNULL):
+            // two statements; the last value that T's identity gave (the insert's own).
+            s = Regex.Replace(s, "([^;\\s(])\\s*(SELECT\\s+(?:IDENT_CURRENT\\b|(?:ISNULL\\s*\\(\\s*)?last_insert_rowid\\(\\)))", "$1; $2", I);
             // INSERT INTO t (cols) ( SELECT ... ): the rows of a select in parentheses (F_Scheduler's links of an appointment).
             s = Regex.Replace(s, @"^(\s*INSERT\s+INTO\s+[\w.""]+\s*\([^()]*\)\s*)\(\s*(SELECT\b.*)\)\s*;?\s*$", "$1$2", I | RegexOptions.Singleline);
             // INSERT ... VALUES (...) INSERT INTO ... (or SELECT ..., UPDATE ...): two statements on one line (a drawn map object's
