@@ -96,10 +96,10 @@ Public Class C_Stammdaten
     End Function
 
     ''' <summary>
-    ''' Text 619 is read twice, so uctGemeinde and uctGemeindeSchls get the same caption.
+    ''' Text 619 labels uctGemeinde and text 924 labels uctGemeindeSchls.
     ''' </summary>
     Public Shared Function Eingabe_Feld_Germarkung() As ArrayList
-        Dim Texte As Collection = C_Loc.LoadColString(0, "265,325,71,165,328,329,619,324,618,616,617,366,922,923,3177", "")
+        Dim Texte As Collection = C_Loc.LoadColString(0, "265,325,71,165,924,329,619,324,618,616,617,366,922,923,3177", "")
         Dim oKomp As New ArrayList
         oKomp.Add(New Object() {Texte.Item("265"), "ucnLDNR"})
         oKomp.Add(New Object() {Texte.Item("325"), "ucnHektar"})
@@ -111,7 +111,7 @@ Public Class C_Stammdaten
         oKomp.Add(New Object() {Texte.Item("618"), "uchNationen"})
         oKomp.Add(New Object() {Texte.Item("616"), "uchBundesland"})
         oKomp.Add(New Object() {Texte.Item("617"), "uchLandkreis"})
-        oKomp.Add(New Object() {Texte.Item("619"), "uctGemeindeSchls"})
+        oKomp.Add(New Object() {Texte.Item("924"), "uctGemeindeSchls"})
         oKomp.Add(New Object() {Texte.Item("366"), "uctGemarkungKnzhl"})
         oKomp.Add(New Object() {Texte.Item("922"), "ucnZaehler"})
         oKomp.Add(New Object() {Texte.Item("923"), "ucnNenner"})
