@@ -27,13 +27,13 @@ Partial Public Class C_SyncADR
       For i As Integer = 0 To OADR.Count - 1
         Dim IDGr As Integer = 0
         Dim IDADR_GR As Integer = 0
-        ' The leading 0 keeps the SQL valid when the value is empty or non-numeric, since Val then
-        ' gives 0 and the clause reads "=00". For example, ID 57 becomes "=057", which SQL Server
+        ' The leading 0 is prefixed to the ID. For example, ID 57 becomes "=057", which SQL Server
         ' reads as 57.
-        strSQL = "SELECT ADR_GR.ID FROM ADR_GR WHERE ADR_GR.ID_ADR =0" & IDADR & "  AND ID_T_GR_ADRESS =0" & Val(OADR(i).Element("ID_T_GR_ADRESS").Value.ToString)
-        If C_Data.Table(strSQL).Rows.Count > 0 Then
+        strSQL = "SELECT ADR_GR.ID FROM ADR_GR INNER JOIN T_GR_ADRESS ON T_GR_ADRESS.ID = ADR_GR.ID_T_GR_ADRESS WHERE ADR_GR.ID_ADR =0" & IDADR & " AND T_GR_ADRESS.UNZULASSIG = 0 AND T_GR_ADRESS.KURZ = @KURZ AND T_GR_ADRESS.TYP = @TYP"
+        Dim dtAdrGr As DataTable = C_Data.Table(strSQL, C_Data.ParBindNVarCh("KURZ", 100, OADR(i).Element("KURZ").Value.ToString), C_Data.ParBindNVarCh("TYP", 100, OADR(i).Element("TYP").Value.ToString))
+        If dtAdrGr.Rows.Count > 0 Then
           ' nicht update only insert
-          IDADR_GR = C_Data.Table(strSQL).Rows(0)(0)
+          IDADR_GR = dtAdrGr.Rows(0)(0)
           IDWriteToSQLite.Add(IDADR_GR)
           'Check if Deleted
         ElseIf IsKatGrDeletedRecord("ADR_GR", IDADR, OADR(i).Element("ID_T_GR_ADRESS").Value.ToString, OADR(i).Element("DATUM").Value.ToString) = True Then
@@ -42,8 +42,8 @@ Partial Public Class C_SyncADR
         Else
           'check if ID_T_GR_ADRESS is present
           strSQL = "SELECT  T_GR_ADRESS.ID  FROM T_GR_ADRESS WHERE T_GR_ADRESS.UNZULASSIG = 0   AND T_GR_ADRESS.KURZ = '" & Replace(OADR(i).Element("KURZ").Value.ToString, "'", "''") & "'  AND T_GR_ADRESS.TYP = '" & Replace(OADR(i).Element("TYP").Value.ToString, "'", "''") & "'"
-          ' The existing-row check above uses the file's ID_T_GR_ADRESS, while the insert uses the
-          ' local ID resolved here by KURZ and TYP among rows with UNZULASSIG = 0.
+          ' Both the existing-row check above and the insert use the local ID resolved by KURZ and
+          ' TYP among rows with UNZULASSIG = 0.
           If C_Data.Table(strSQL).Rows.Count > 0 Then
             IDGr = C_Data.Table(strSQL).Rows(0)(0)
           Else
@@ -63,7 +63,7 @@ Partial Public Class C_SyncADR
             ' an ID to target.
             strSQL = "INSERT INTO ADR_GR  (ID_ADR,ID_USERS, DATUM, ID_T_GR_ADRESS) " &
             " VALUES ( " & IDADR & "," & C_SharedData.ID_User & ", GETDATE() ," & IIf(IDGr = 0, "NULL", IDGr) & ") " &
-             "SELECT IDENT_CURRENT('ADR_GR') "
+             "SELECT SCOPE_IDENTITY() "
             IDADR_GR = C_Data.Table(strSQL).Rows(0)(0)
             IDWriteToSQLite.Add(IDADR_GR)
           End If
@@ -92,9 +92,9 @@ Partial Public Class C_SyncADR
         If test = False Then
           'check if Deleted
           Dim OADR_GR = (From q In ObneZo_ADR.Elements("ADRESSES").Elements("DATA_DEL").Elements("ADR_KAT_GR_DEL_LOG") Where q.Element("T_ID").Value = "4" And q.Element("ID_ADR").Value = IDADR And q.Element("ID_T_KAT_GR_ADRESS").Value = SQLdataGr.Rows(j).Item("ID_T_GR_ADRESS")).ToList
-          ' Entries are sorted on the DATUM text in descending order, and only the first one is
+          ' Entries are sorted on DATUM as a date in descending order, and only the first one is
           ' used.
-          Dim SortedOADR_Del = OADR_GR.OrderByDescending(Function(X) X.Element("DATUM").Value.ToString)
+          Dim SortedOADR_Del = OADR_GR.OrderByDescending(Function(X) CDate(X.Element("DATUM").Value.ToString))
           If SortedOADR_Del.Any = True Then
             Dim TableName = SortedOADR_Del(0).Element("TABLE_NAME").Value.ToString
             Dim T_ID = SortedOADR_Del(0).Element("T_ID").Value.ToString
@@ -104,7 +104,7 @@ Partial Public Class C_SyncADR
               'DateTime XML > Data
               Dim DateDelXML As Date = CDate(SortedOADR_Del(0).Element("DATUM").Value.ToString)
               'DateTime data
-              Dim DateDelSQL As Date = CDate(dtDeleteAdrGr.Rows(0).Item("DATUM"))
+              Dim DateDelSQL As Date = If(IsDBNull(dtDeleteAdrGr.Rows(0).Item("DATUM")), Date.MinValue, CDate(dtDeleteAdrGr.Rows(0).Item("DATUM")))
               ' The row is deleted only when the logged date is strictly later than the local
               ' DATUM. With equal dates the row is kept.
               If DateDelXML > DateDelSQL Then
@@ -157,10 +157,11 @@ Partial Public Class C_SyncADR
       For i As Integer = 0 To OADR.Count - 1
         Dim IDKat As Integer = 0
         Dim IDADR_Kat As Integer = 0
-        strSQL = "SELECT ADR_KAT.ID FROM ADR_KAT WHERE ADR_KAT.ID_ADR =0" & IDADR & " AND  ID_T_KAT_ADRESS =0" & Val(OADR(i).Element("ID_T_KAT_ADRESS").Value.ToString)
-        If C_Data.Table(strSQL).Rows.Count > 0 Then
+        strSQL = "SELECT ADR_KAT.ID FROM ADR_KAT INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = ADR_KAT.ID_T_KAT_ADRESS WHERE ADR_KAT.ID_ADR =0" & IDADR & " AND T_KAT_ADRESS.UNZULASSIG = 0 AND T_KAT_ADRESS.KURZ = @KURZ AND T_KAT_ADRESS.TYP = @TYP"
+        Dim dtAdrKat As DataTable = C_Data.Table(strSQL, C_Data.ParBindNVarCh("KURZ", 100, OADR(i).Element("KURZ").Value.ToString), C_Data.ParBindNVarCh("TYP", 100, OADR(i).Element("TYP").Value.ToString))
+        If dtAdrKat.Rows.Count > 0 Then
           ' nicht update only insert
-          IDADR_Kat = C_Data.Table(strSQL).Rows(0)(0)
+          IDADR_Kat = dtAdrKat.Rows(0)(0)
           IDWriteToSQLite.Add(IDADR_Kat)
           'Check if Deleted
         ElseIf IsKatGrDeletedRecord("ADR_KAT", IDADR, OADR(i).Element("ID_T_KAT_ADRESS").Value.ToString, OADR(i).Element("DATUM").Value.ToString) = True Then
@@ -180,7 +181,7 @@ Partial Public Class C_SyncADR
           If IDADR_Kat = 0 Then
             strSQL = "INSERT INTO ADR_KAT  (ID_ADR,ID_USERS, DATUM, ID_T_KAT_ADRESS) " &
                   " VALUES ( " & IDADR & "," & C_SharedData.ID_User & ", GETDATE() ," & IIf(IDKat = 0, "NULL", IDKat) & ") " &
-                  "SELECT IDENT_CURRENT('ADR_KAT') "
+                  "SELECT SCOPE_IDENTITY() "
             IDADR_Kat = C_Data.Table(strSQL).Rows(0)(0)
             IDWriteToSQLite.Add(IDADR_Kat)
           End If
@@ -208,7 +209,7 @@ Partial Public Class C_SyncADR
           'Check if Deleted
           Dim OADR_KAT = (From q In ObneZo_ADR.Elements("ADRESSES").Elements("DATA_DEL").Elements("ADR_KAT_GR_DEL_LOG")
                        Where q.Element("T_ID").Value = "2" And q.Element("ID_ADR").Value = IDADR And q.Element("ID_T_KAT_GR_ADRESS").Value = SQLdataKat.Rows(j).Item("ID_T_KAT_ADRESS")).ToList
-          Dim SortedOADR_Del = OADR_KAT.OrderByDescending(Function(X) X.Element("DATUM").Value.ToString)
+          Dim SortedOADR_Del = OADR_KAT.OrderByDescending(Function(X) CDate(X.Element("DATUM").Value.ToString))
           If SortedOADR_Del.Any = True Then
             Dim TableName = SortedOADR_Del(0).Element("TABLE_NAME").Value.ToString
             Dim T_ID = SortedOADR_Del(0).Element("T_ID").Value.ToString
@@ -218,7 +219,7 @@ Partial Public Class C_SyncADR
               'DateTime XML > Data
               Dim DateDelXML As Date = CDate(SortedOADR_Del(0).Element("DATUM").Value.ToString)
               'DateTime data
-              Dim DateDelSQL As Date = CDate(dtDeleteAdrKat.Rows(0).Item("DATUM"))
+              Dim DateDelSQL As Date = If(IsDBNull(dtDeleteAdrKat.Rows(0).Item("DATUM")), Date.MinValue, CDate(dtDeleteAdrKat.Rows(0).Item("DATUM")))
               If DateDelXML > DateDelSQL Then
                 Try
                   strSQL = "wfp_ADR_KAT_DEL"
