@@ -40,9 +40,9 @@ Partial Public Class C_SyncADR
                             ' True for it and its change date.
                             If IsDeletedRecord("T_QUASATOR", .ElementAt(Index).Elements("GUID").Value.ToString, .ElementAt(Index).Elements("DATUM_ANDERUNG").Value.ToString) Then Continue For
                         End If
-                        ' CDate parses with the current culture. The same text is later sent to
+                        ' Parsed as day.month.year, the same as the text later sent to
                         ' SQL Server with style 104 (dd.mm.yyyy).
-                        valnow = CDate(.ElementAt(Index).Elements("DATUM_ANDERUNG").Value.ToString)
+                        valnow = DateTime.Parse(.ElementAt(Index).Elements("DATUM_ANDERUNG").Value.ToString, CultureInfo.GetCultureInfo("de-DE"))
                         ' The first invalid record stops the whole import with False. Later
                         ' records are not processed.
                         If .ElementAt(Index).Elements("WO1").Value.ToString = "" Then
@@ -109,8 +109,8 @@ Partial Public Class C_SyncADR
                                  IIf(.ElementAt(Index).Elements("ORTSNAME").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(Index).Elements("ORTSNAME").Value.ToString, "'", "''") & "'") & "," &
                                  If(.ElementAt(Index).Elements("HEKTAR").Value.ToString = "", "NULL", ToSqlDecimalLiteral(Replace(.ElementAt(Index).Elements("HEKTAR").Value.ToString, ",", "."))) & "," &
                                  If(.ElementAt(Index).Elements("LDNR").Value.ToString = "", "NULL", ToSqlDecimalLiteral(Replace(.ElementAt(Index).Elements("LDNR").Value.ToString, ",", "."))) & "," &
-                                  IIf(.ElementAt(Index).Elements("STANDART").Value.ToString = True, 1, 0) & "," &
-                                  IIf(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString = True, 1, 0) & ")"
+                                  IIf(.ElementAt(Index).Elements("STANDART").Value.ToString <> "" AndAlso CBool(.ElementAt(Index).Elements("STANDART").Value.ToString), 1, 0) & "," &
+                                  IIf(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString <> "" AndAlso CBool(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString), 1, 0) & ")"
 
                             DorlaVex.C_Data.ExecuteSQL(strSQL)
                             hasWLD = newID
@@ -140,8 +140,8 @@ Partial Public Class C_SyncADR
                                 " ORTSNAME =" & IIf(.ElementAt(Index).Elements("ORTSNAME").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(Index).Elements("ORTSNAME").Value.ToString, "'", "''") & "'") & "," &
                                 " HEKTAR =" & If(.ElementAt(Index).Elements("HEKTAR").Value.ToString = "", "NULL", ToSqlDecimalLiteral(Replace(.ElementAt(Index).Elements("HEKTAR").Value.ToString, ",", "."))) & "," &
                                 " LDNR =" & If(.ElementAt(Index).Elements("LDNR").Value.ToString = "", "NULL", ToSqlDecimalLiteral(Replace(.ElementAt(Index).Elements("LDNR").Value.ToString, ",", "."))) & "," &
-                                " STANDART =" & IIf(.ElementAt(Index).Elements("STANDART").Value.ToString = True, 1, 0) & "," &
-                                " UNZULASSIG =" & IIf(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString = True, 1, 0) &
+                                " STANDART =" & IIf(.ElementAt(Index).Elements("STANDART").Value.ToString <> "" AndAlso CBool(.ElementAt(Index).Elements("STANDART").Value.ToString), 1, 0) & "," &
+                                " UNZULASSIG =" & IIf(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString <> "" AndAlso CBool(.ElementAt(Index).Elements("UNZULASSIG").Value.ToString), 1, 0) &
                                 " WHERE ID =0" & hasWLD
                             DorlaVex.C_Data.ExecuteSQL(strSQL)
                         End If
@@ -173,7 +173,7 @@ Partial Public Class C_SyncADR
                                 ' The geometry is built from WKT with the given SRID. The new ID
                                 ' is read in the same batch as the insert. A non-numeric SRID
                                 ' throws before any SQL runs.
-                                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , geometry::STGeomFromText('" & Replace(.ElementAt(Index2).Elements("GEO").Value.ToString, "'", "''") & "'," & ToSqlIntegerLiteral(.ElementAt(Index2).Elements("SRID").Value.ToString) & "))   SELECT IDENT_CURRENT('GEO_POSITION') "
+                                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , geometry::STGeomFromText('" & Replace(.ElementAt(Index2).Elements("GEO").Value.ToString, "'", "''") & "'," & ToSqlIntegerLiteral(.ElementAt(Index2).Elements("SRID").Value.ToString) & "))   SELECT SCOPE_IDENTITY() "
                                 ID_GEO_POSITION = DorlaVex.C_Data.Table(strSQL).Rows(0)(0)
 
                                 strSQL = " INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP,INFO,ID_GEO_POSITION )  VALUES ( " & hasWLD & " ," & If(.ElementAt(Index2).Elements("TYP").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(Index2).Elements("TYP").Value.ToString, "'", "''") & "'") & "," &
