@@ -81,13 +81,14 @@ Partial Public Class C_SyncADR
                                 strSQL &= IIf(XNode_ADR_ANSPRECH(j).Element("STANDART").Value.ToString, 1, 0)
                                 ' Insert and identity query go in one batch; the returned ID is
                                 ' used by the follow-up update below.
-                                strSQL &= ")  SELECT IDENT_CURRENT('ADR_ANSPRECH') "
+                                strSQL &= ")  SELECT SCOPE_IDENTITY() "
                                 intID = C_Data.Table(strSQL).Rows(0).Item(0)
                             Case Is > 0
 
                                 '*** Zeile vorhanden, Auf Aktualität prüfen und ggf updaten
                                 strSQL = "SELECT DATUM_ANDERUNG FROM ADR_ANSPRECH WHERE ID =0" & intID
-                                Dim dtmdtmLetzteAenderungAusDB As DateTime = CDate(C_Data.Table(strSQL).Rows(0).Item("DATUM_ANDERUNG"))
+                                Dim objLetzteAenderungAusDB As Object = C_Data.Table(strSQL).Rows(0).Item("DATUM_ANDERUNG")
+                                Dim dtmdtmLetzteAenderungAusDB As DateTime = If(IsDBNull(objLetzteAenderungAusDB), Date.MinValue, CDate(objLetzteAenderungAusDB))
                                 '  *** Datensatz aktuell ? 
                                 If dtmLetzteAenderung <= dtmdtmLetzteAenderungAusDB Then '  Datensatz aktuell, nächster Datensatz
                                     SyncTableADR_ANSP_ALL = True
