@@ -229,8 +229,8 @@ Partial Public Class C_SyncADR
       ' failing.
       strSQL = "UPDATE ADR SET NUMMER = " & IIf(dr("NUMMER").ToString = "", "NULL", "'" & Replace(Replace(dr("NUMMER").ToString, ",", "."), "'", "''") & "'") & "," & _
               " ID_ACL_ORG = " & IIf(ID_ACL_ORG = 0, "NULL", ID_ACL_ORG) & "," & _
-              "ID_USERS_ANDERUNG = " & SqlInteger(dr("ID_USERS_ANDERUNG")) & "," & _
-              "ID_USERS = " & SqlInteger(dr("ID_USERS")) & "," & _
+              "ID_USERS_ANDERUNG = " & IIf(dr("ID_USERS_ANDERUNG").ToString = "", "NULL", SqlInteger(dr("ID_USERS_ANDERUNG"))) & "," & _
+              "ID_USERS = " & IIf(dr("ID_USERS").ToString = "", "NULL", SqlInteger(dr("ID_USERS"))) & "," & _
               "DATUM  = " & IIf(dr("DATUM").ToString = "", "GETDATE()", "CONVERT(DATETIME, '" & Replace(dr("DATUM").ToString, "'", "''") & "',104)") & "," & _
               "DATUM_ANDERUNG  = " & IIf(dr("DATUM_ANDERUNG").ToString = "", "GETDATE()", "CONVERT(DATETIME, '" & Replace(dr("DATUM_ANDERUNG").ToString, "'", "''") & "',104)") & "," & _
               "UNZULASSIG = " & IIf(dr("UNZULASSIG") = True, 1, 0) & "," & _
@@ -316,7 +316,7 @@ Partial Public Class C_SyncADR
 
             strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & _
                 " VALUES(" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & GeoData.GetSQL_Geometry_Point(g1) & ") " & _
-                " SELECT IDENT_CURRENT('GEO_POSITION') "
+                " SELECT SCOPE_IDENTITY() "
             Dim _ID_GEO_POSITION As Integer = Table(strSQL).Rows(0)(0)
             strSQL = "UPDATE ADR SET ID_GEO_POSITION = " & _ID_GEO_POSITION & " WHERE ID = " & ID_ADR
             ExecuteSQL(strSQL)
@@ -364,7 +364,7 @@ Partial Public Class C_SyncADR
          If dtADR_FREE.Rows.Count = 0 Then
             strSQL = "INSERT INTO ADR_FREE" & _
                      " (ID_ADR) VALUES (" & ID_ADR & ") " & _
-                    " SELECT IDENT_CURRENT('ADR_FREE') "
+                    " SELECT SCOPE_IDENTITY() "
             ID_ADR_FREE = Table(strSQL).Rows(0)(0)
          Else
             ID_ADR_FREE = dtADR_FREE.Rows(0)(0)
