@@ -91,8 +91,8 @@ Partial Public Class C_SyncADR
                                 IIf(ObneZo_ADR_Zert.ElementAt(n1306).Elements("NUMMER").Value = "", "NULL", "'" & Replace(ObneZo_ADR_Zert.ElementAt(n1306).Elements("NUMMER").Value, "'", "''") & "'") & "," &
                                 IIf(ObneZo_ADR_Zert.ElementAt(n1306).Elements("DAT_VON").Value = "", "NULL", " CONVERT(datetime, '" & Replace(ObneZo_ADR_Zert.ElementAt(n1306).Elements("DAT_VON").Value, "'", "''") & "', 104)") & "," &
                                 IIf(ObneZo_ADR_Zert.ElementAt(n1306).Elements("DAT_BIS").Value = "", "NULL", " CONVERT(datetime, '" & Replace(ObneZo_ADR_Zert.ElementAt(n1306).Elements("DAT_BIS").Value, "'", "''") & "', 104)") & ")  " &
-                                " SELECT IDENT_CURRENT('ADR_ZERT') "
-                    ' The batch's trailing SELECT returns the new ID through IDENT_CURRENT.
+                                " SELECT SCOPE_IDENTITY() "
+                    ' The batch's trailing SELECT returns the new ID through SCOPE_IDENTITY.
                     ID_ADR_Zert = DorlaVex.C_Data.Table(strSQL).Rows(0).Item(0)
                 Else
                     ' The ID is appended after a literal 0, so ID 57 becomes "ID =057", which SQL
