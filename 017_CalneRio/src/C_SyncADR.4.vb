@@ -81,7 +81,7 @@ Partial Public Class C_SyncADR
                    IIf(qADR_GEBUHREN_FBG(i).<NAME>.Value.ToString = "", "NULL", "'" & Replace(qADR_GEBUHREN_FBG(i).<NAME>.Value.ToString, "'", "''") & "'") & "," &
                    IIf(qADR_GEBUHREN_FBG(i).<WERT>.Value.ToString = "", "NULL",
                        "'" & Replace(Replace(qADR_GEBUHREN_FBG(i).<WERT>.Value.ToString, ",", "."), "'", "''") & "'") & "," &
-                   IIf(qADR_GEBUHREN_FBG(i).<KENNZEICHEN>.Value.ToString = "", "NULL", "'" & Replace(qADR_GEBUHREN_FBG(i).<KENNZEICHEN>.Value.ToString, "'", "''") & "'") & ")   SELECT IDENT_CURRENT('ADR_GEBUHREN_FBG') "
+                   IIf(qADR_GEBUHREN_FBG(i).<KENNZEICHEN>.Value.ToString = "", "NULL", "'" & Replace(qADR_GEBUHREN_FBG(i).<KENNZEICHEN>.Value.ToString, "'", "''") & "'") & ")   SELECT SCOPE_IDENTITY() "
 
                 ID_ADR_GEBUHREN_FBG = CInt(C_Data.Table(strSQL).Rows(0)(0))
             Else
