@@ -47,7 +47,7 @@ Partial Public Class C_SyncADR
         Dim ID_ADR As Integer = DorlaVex.C_Data.Table(strSQL).Rows(0)(0)
 
         Dim records = From row In ObneZo_ADR.Elements("ADRESSES").Elements("DATA").Elements("ADR").Elements("ADR_BEITRAEGE")
-                      Where row.Elements("GUID").Value = strADR_GUID
+                      Where row.Parent.Elements("GUID").Value = strADR_GUID
 
         If records.Any = False Then Return True
 
@@ -118,7 +118,7 @@ Partial Public Class C_SyncADR
                                                 IIf(records(i).Elements("ANGEFANGENE").Value.ToString, 1, 0) & "," &
                                                 SqlDecimalLiteral(records(i).Elements("FLACHENBEIRTRAG").Value.ToString) & "," &
                                                  IIf(ID_T_Beitragtyp = 0, "NULL", ID_T_Beitragtyp) & ")  " &
-                                                 " SELECT IDENT_CURRENT('ADR_BEITRAEGE')"
+                                                 " SELECT SCOPE_IDENTITY()"
                 ID_ADR_BEITRAEGE = DorlaVex.C_Data.Table(strSQL).Rows(0)(0)
 
             Else
