@@ -62,9 +62,10 @@ Partial Public Class C_SyncADR
 
             End If
 
-            ' The implicit String-to-DateTime conversion follows the current culture and needs
-            ' a non-empty value.
-            Dim selDATUM_ANDERUNG As DateTime = ADRKONTAKT.Elements("DATUM_ANDERUNG").Value.ToString
+            ' The change date is read in the dd.mm.yyyy form of style 104. An empty or
+            ' unreadable value counts as the earliest date.
+            Dim selDATUM_ANDERUNG As DateTime
+            DateTime.TryParse(ADRKONTAKT.Elements("DATUM_ANDERUNG").Value.ToString, New System.Globalization.CultureInfo("de-DE"), System.Globalization.DateTimeStyles.None, selDATUM_ANDERUNG)
 
             ' Only types with UNZULASSIG null or 0 match. An empty KURZ is logged as "Leer",
             ' and the import stops before anything is written.
@@ -133,17 +134,18 @@ Partial Public Class C_SyncADR
                     IIf(ADRKONTAKT.Elements("VERTEILER2").Value.ToString = True, 1, 0) & "," &
                     IIf(ADRKONTAKT.Elements("VERTEILER3").Value.ToString = True, 1, 0) & "," &
                     IIf(ADRKONTAKT.Elements("FOERDERFAEHIG").Value.ToString = True, 1, 0) & " ) " &
-                    "  SELECT IDENT_CURRENT('ADR_WB') "
+                    "  SELECT SCOPE_IDENTITY() "
 
-                ' The batch ends by returning IDENT_CURRENT('ADR_WB'), the last identity value
-                ' issued for the table. That value becomes the ID of the new row.
+                ' The batch ends by returning SCOPE_IDENTITY(), the identity value issued by
+                ' this insert. That value becomes the ID of the new row.
                 ID_WB = C_Data.Table(strSQL).Rows(0)(0)
             Else
                 ' The leading 0 only prefixes the number: ID_WB 42 yields "ID =042", which SQL
                 ' Server reads as 42.
                 strSQL = "SELECT DATUM_ANDERUNG FROM ADR_WB WHERE ID =0" & ID_WB
 
-                Dim editDATUM_ANDERUNG As DateTime = C_Data.Table(strSQL).Rows(0)("DATUM_ANDERUNG")
+                Dim objDATUM_ANDERUNG As Object = C_Data.Table(strSQL).Rows(0)("DATUM_ANDERUNG")
+                Dim editDATUM_ANDERUNG As DateTime = If(IsDBNull(objDATUM_ANDERUNG), Date.MinValue, CDate(objDATUM_ANDERUNG))
 
                 ' Only a strictly newer change date overwrites the row. On an equal or older
                 ' date the closing update below is skipped too, so GUID and LAST_ADR_IMP stay
