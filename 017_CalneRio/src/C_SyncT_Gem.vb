@@ -21,7 +21,7 @@ Public Class C_SyncT_Gem
     ''' Returns False at the first record that fails a check, after the records before it have
     ''' already been passed to ExecuteSQL; True only when every GEM element was handled or skipped.
     ''' </summary>
-    Public Function SyncT_Gemarkung(ObneZo_GEM As XDocument, strMsg As String) As Boolean
+    Public Function SyncT_Gemarkung(ObneZo_GEM As XDocument, ByRef strMsg As String) As Boolean
         Dim blnREturn As Boolean = False
         Dim strSQL As String = ""
 
@@ -187,7 +187,7 @@ Public Class C_SyncT_Gem
                      " GUID =" & IIf(ListOfMappings.ElementAt(i).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(ListOfMappings.ElementAt(i).Elements("GUID").Value.ToString, "'", "''") & "'") & "," &
                      " DATUM =" & IIf(ListOfMappings.ElementAt(i).Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(ListOfMappings.ElementAt(i).Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " &
                      " DATUM_ANDERUNG =" & IIf(ListOfMappings.ElementAt(i).Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(ListOfMappings.ElementAt(i).Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " &
-                      " LAST_ADR_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104) " & _
+                      " LAST_ADR_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104) " & _
                      " WHERE ID =0" & IdGem
             C_Data.ExecuteSQL(strSQL)
         Next
