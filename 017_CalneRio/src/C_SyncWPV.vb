@@ -189,7 +189,7 @@ Public Class C_SyncWPV
                   " ZAHLDATUM = " & IIf(dr("ZAHLDATUM").ToString = "", "NULL", " CONVERT(datetime, '" & Replace(dr("ZAHLDATUM").ToString, "'", "''") & "', 104)") & "," & _
                   " LAUFZEITENDE = " & IIf(dr("LAUFZEITENDE").ToString = "", "NULL", " CONVERT(datetime, '" & Replace(dr("LAUFZEITENDE").ToString, "'", "''") & "', 104)") & "," & _
                   " LAUFZEITBEGINN = " & IIf(dr("LAUFZEITBEGINN").ToString = "", "NULL", " CONVERT(datetime, '" & Replace(dr("LAUFZEITBEGINN").ToString, "'", "''") & "', 104)") & "," & _
-                  " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104) , " & _
+                  " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104) , " & _
                   " ID_T_FWJ= " & ID_T_FWJ & _
                  " WHERE ID=" & ID_WPV_KOPF
         Table(strSQL)
@@ -290,7 +290,7 @@ Public Class C_SyncWPV
                 End If
 
 
-                If .ElementAt(nFileDB).Elements("T_EINSCHLAGSART_KURZ") IsNot Nothing Then
+                If .ElementAt(nFileDB).Elements("T_EINSCHLAGSART_KURZ").Any Then
                     strSQL = "SELECT T_EINSCHLAGSART.ID FROM T_EINSCHLAGSART" &
                                     " WHERE T_EINSCHLAGSART.KURZ = '" & Replace(.ElementAt(nFileDB).Elements("T_EINSCHLAGSART_KURZ").Value.ToString, "'", "''") & "'"
                     Dim dt As DataTable = Table(strSQL)
@@ -313,7 +313,7 @@ Public Class C_SyncWPV
                             IIf(CBool(.ElementAt(nFileDB).Elements("JAHR_WIEDERKEHR").Value.ToString), 1, 0) & "," & _
                             IIf(.ElementAt(nFileDB).Elements("DATUM_PLAN").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM_PLAN").Value.ToString, "'", "''") & "', 104)") & "," & _
                             IIf(.ElementAt(nFileDB).Elements("DATUM_ERLEDIGT").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM_ERLEDIGT").Value.ToString, "'", "''") & "', 104)") & "," & _
-                            IIf(.ElementAt(nFileDB).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("GUID").Value.ToString, "'", "''") & "'") & ")  SELECT IDENT_CURRENT('WPV_PLAN') "
+                            IIf(.ElementAt(nFileDB).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("GUID").Value.ToString, "'", "''") & "'") & ")  SELECT SCOPE_IDENTITY() "
                     ID_WPV_PLAN = CInt(Table(strSQL).Rows(0).Item(0))
 
                 Else   ' Update
@@ -351,7 +351,7 @@ Public Class C_SyncWPV
                         " GUID =" & IIf(.ElementAt(nFileDB).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                         " DATUM =" & IIf(.ElementAt(nFileDB).Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                         " DATUM_ANDERUNG =" & IIf(.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                        " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                        " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                         " WHERE ID =0" & ID_WPV_PLAN
                 ExecuteSQL(strSQL)
                 SyncTablePlanGemarkung(sq, .ElementAt(nFileDB).Elements("GUID").Value.ToString, strMsg, strSQL, LogImpExp)
@@ -473,7 +473,7 @@ Public Class C_SyncWPV
                        SqlNumber(.ElementAt(nFileDB).Elements("AUSGABEN").Value.ToString) & "," & _
                        IIf(.ElementAt(nFileDB).Elements("DOC_DIRECTORY").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("DOC_DIRECTORY").Value.ToString, "'", "''") & "'") & "," & _
                        IIf(.ElementAt(nFileDB).Elements("DOC_FILENAME").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("DOC_FILENAME").Value.ToString, "'", "''") & "'") & "," & _
-                       IIf(CBool(.ElementAt(nFileDB).Elements("IMPORTED").Value.ToString), 1, 0) & " )  SELECT IDENT_CURRENT('WPV_NACHWEIS') "
+                       IIf(CBool(.ElementAt(nFileDB).Elements("IMPORTED").Value.ToString), 1, 0) & " )  SELECT SCOPE_IDENTITY() "
                     ID_WPV_NACHWEIS = CInt(Table(strSQL).Rows(0).Item(0))
 
                 Else ' Update
@@ -511,7 +511,7 @@ Public Class C_SyncWPV
                              " GUID =" & IIf(.ElementAt(nFileDB).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(.ElementAt(nFileDB).Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                              " DATUM =" & IIf(.ElementAt(nFileDB).Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                              " DATUM_ANDERUNG =" & IIf(.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                             " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                             " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                              " WHERE ID =0" & ID_WPV_NACHWEIS
                 ExecuteSQL(strSQL)
 
@@ -568,13 +568,13 @@ Public Class C_SyncWPV
             If ID_WPV_DOKUMENTE = 0 Then  ' Insert
                 strSQL = "INSERT INTO WPV_DOKUMENTE  (ID_WPV_KOPF, ID_USERS, ID_USERS_ANDERUNG, DATUM,DATUM_ANDERUNG, DOKUMENT,BEMERKUNG) " &
                                          " VALUES ( " & ID_WPV_KOPF & "," & ID_User & " , " & ID_User & " ,  GETDATE() ,GETDATE() ," & IIf(sq.ElementAt(nFileDB).Elements("DOKUMENT").Value.ToString = "", "NULL", "'" & Replace(sq.ElementAt(nFileDB).Elements("DOKUMENT").Value.ToString, "'", "''") & "'") & "," &
-                                           IIf(sq.ElementAt(nFileDB).Elements("BEMERKUNG").Value.ToString = "", "NULL", "'" & Replace(sq.ElementAt(nFileDB).Elements("BEMERKUNG").Value.ToString, "'", "''") & "'") & ")   SELECT IDENT_CURRENT('WPV_DOKUMENTE') "
+                                           IIf(sq.ElementAt(nFileDB).Elements("BEMERKUNG").Value.ToString = "", "NULL", "'" & Replace(sq.ElementAt(nFileDB).Elements("BEMERKUNG").Value.ToString, "'", "''") & "'") & ")   SELECT SCOPE_IDENTITY() "
                 ID_WPV_DOKUMENTE = CInt(Table(strSQL).Rows(0).Item(0))
 
             Else   ' Update
 
-                strSQL = "SELECT DATUM FROM WPV_DOKUMENTE WHERE ID =0" & ID_WPV_DOKUMENTE
-                Dim dtDatumAndernTab As Date = CDate(Table(strSQL).Rows(0).Item("DATUM"))
+                strSQL = "SELECT DATUM_ANDERUNG FROM WPV_DOKUMENTE WHERE ID =0" & ID_WPV_DOKUMENTE
+                Dim dtDatumAndernTab As Date = CDate(Table(strSQL).Rows(0).Item("DATUM_ANDERUNG"))
                 If dtDatumAnderung <= dtDatumAndernTab Then
                     SyncTableWPV_Dokumente = True
                     Continue For
@@ -594,7 +594,7 @@ Public Class C_SyncWPV
                            " GUID =" & IIf(sq.ElementAt(nFileDB).Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(sq.ElementAt(nFileDB).Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                            " DATUM =" & IIf(sq.ElementAt(nFileDB).Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(sq.ElementAt(nFileDB).Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                            " DATUM_ANDERUNG =" & IIf(sq.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(sq.ElementAt(nFileDB).Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104) ," & _
+                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104) ," & _
                            " DOKUMENT_FILE = @docFile " & _
                            " WHERE ID =0" & ID_WPV_DOKUMENTE
 
@@ -723,7 +723,7 @@ Public Class C_SyncWPV
                     dtTGem = Nothing
 
                     strSQL = " INSERT INTO WPV_PLAN_T_GEMARKUNG (DATUM_ANDERUNG, DATUM,ID_USERS,ID_USERS_ANDERUNG,ID_WPV_PLAN,ID_T_GEMARKUNG) " & _
-                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_PLAN & " , " & ID_T_GEMARKUNG & ")  SELECT IDENT_CURRENT('WPV_PLAN_T_GEMARKUNG')  "
+                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_PLAN & " , " & ID_T_GEMARKUNG & ")  SELECT SCOPE_IDENTITY()  "
                     ID_WPV_PLAN_T_GEMARKUNG = CInt(Table(strSQL).Rows(0).Item(0))
                 End If
                 strSQL = "UPDATE WPV_PLAN_T_GEMARKUNG " & _
@@ -733,7 +733,7 @@ Public Class C_SyncWPV
                          " GUID =" & IIf(PLAN_GEM.Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(PLAN_GEM.Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                          " DATUM =" & IIf(PLAN_GEM.Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(PLAN_GEM.Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                          " DATUM_ANDERUNG =" & IIf(PLAN_GEM.Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(PLAN_GEM.Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                         " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                         " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                          " WHERE ID =0" & ID_WPV_PLAN_T_GEMARKUNG
                 ExecuteSQL(strSQL)
             End With
@@ -780,7 +780,7 @@ Public Class C_SyncWPV
                     dtTWald = Nothing
 
                     strSQL = " INSERT INTO WPV_PLAN_T_QUASATOR (DATUM_ANDERUNG, DATUM,ID_USERS,ID_USERS_ANDERUNG,ID_WPV_PLAN,ID_T_QUASATOR) " & _
-                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_PLAN & " , " & ID_T_QUASATOR & ")  SELECT IDENT_CURRENT('WPV_PLAN_T_QUASATOR')  "
+                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_PLAN & " , " & ID_T_QUASATOR & ")  SELECT SCOPE_IDENTITY()  "
                     ID_WPV_PLAN_T_QUASATOR = CInt(Table(strSQL).Rows(0).Item(0))
                 End If
 
@@ -791,7 +791,7 @@ Public Class C_SyncWPV
                          " GUID =" & IIf(PLAN_WALD.Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(PLAN_WALD.Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                          " DATUM =" & IIf(PLAN_WALD.Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(PLAN_WALD.Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                          " DATUM_ANDERUNG =" & IIf(PLAN_WALD.Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(PLAN_WALD.Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                         " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                         " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                          " WHERE ID =0" & ID_WPV_PLAN_T_QUASATOR
                 ExecuteSQL(strSQL)
             End With
@@ -839,7 +839,7 @@ Public Class C_SyncWPV
 
                     strSQL = " INSERT INTO WPV_NACHWEIS_T_GEMARKUNG (DATUM_ANDERUNG, DATUM,ID_USERS,ID_USERS_ANDERUNG, " & _
                            " ID_WPV_NACHWEIS,ID_T_GEMARKUNG) " & _
-                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_NACHWEIS & " , " & ID_T_GEMARKUNG & ")  SELECT IDENT_CURRENT('WPV_NACHWEIS_T_GEMARKUNG')  "
+                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_NACHWEIS & " , " & ID_T_GEMARKUNG & ")  SELECT SCOPE_IDENTITY()  "
                     ID_WPV_NACHWEIS_T_GEMARKUNG = CInt(Table(strSQL).Rows(0).Item(0))
                 End If
 
@@ -850,7 +850,7 @@ Public Class C_SyncWPV
                            " GUID =" & IIf(NACHWEIS_GEM.Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(NACHWEIS_GEM.Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                            " DATUM =" & IIf(NACHWEIS_GEM.Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(NACHWEIS_GEM.Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                            " DATUM_ANDERUNG =" & IIf(NACHWEIS_GEM.Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(NACHWEIS_GEM.Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                            " WHERE ID =0" & ID_WPV_NACHWEIS_T_GEMARKUNG
                 ExecuteSQL(strSQL)
             End With
@@ -896,7 +896,7 @@ Public Class C_SyncWPV
 
                     strSQL = " INSERT INTO WPV_NACHWEIS_T_QUASATOR (DATUM_ANDERUNG, DATUM,ID_USERS,ID_USERS_ANDERUNG, " & _
                            " ID_WPV_NACHWEIS,ID_T_QUASATOR) " & _
-                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_NACHWEIS & " , " & ID_T_QUASATOR & ")  SELECT IDENT_CURRENT('WPV_NACHWEIS_T_QUASATOR')  "
+                           "VALUES (GETDATE(),GETDATE()," & ID_User & "," & ID_User & "," & ID_WPV_NACHWEIS & " , " & ID_T_QUASATOR & ")  SELECT SCOPE_IDENTITY()  "
                     ID_WPV_NACHWEIS_T_QUASATOR = CInt(Table(strSQL).Rows(0).Item(0))
                 End If
 
@@ -907,7 +907,7 @@ Public Class C_SyncWPV
                            " GUID =" & IIf(NACHWEIS_WALD.Elements("GUID").Value.ToString = "", "NULL", "'" & Replace(NACHWEIS_WALD.Elements("GUID").Value.ToString, "'", "''") & "'") & "," & _
                            " DATUM =" & IIf(NACHWEIS_WALD.Elements("DATUM").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(NACHWEIS_WALD.Elements("DATUM").Value.ToString, "'", "''") & "', 104)") & " , " & _
                            " DATUM_ANDERUNG =" & IIf(NACHWEIS_WALD.Elements("DATUM_ANDERUNG").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(NACHWEIS_WALD.Elements("DATUM_ANDERUNG").Value.ToString, "'", "''") & "', 104)") & " , " & _
-                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport & "', 104)  " & _
+                           " LAST_WPV_IMP =  CONVERT(datetime, '" & GetTimeImport.ToString("dd.MM.yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "', 104)  " & _
                            " WHERE ID =0" & ID_WPV_NACHWEIS_T_QUASATOR
                 ExecuteSQL(strSQL)
             End With
