@@ -168,12 +168,12 @@ Public Class C_Waldpflegevertrag
             Dim IDNew_Plan As String
             IDNew_Plan = ""
             sSql = "INSERT INTO WPV_PLAN (ID_WPV_KOPF, " & Cols_Plan & ") SELECT " & IDNew_Kopf & " AS ID_WPV_KOPF, " & Cols_Plan & " FROM WPV_PLAN WHERE WPV_PLAN.ID = 0" & tb.Rows(I_2)("ID").ToString & " " &
-                   "SELECT IDENT_CURRENT('WPV_PLAN') "
+                   "SELECT SCOPE_IDENTITY() "
             ' The new plan ID is read in the same batch as the insert.
             IDNew_Plan = Table(sSql).Rows(0)(0)
 
             'Jahreswiederkehr
-            If tb.Rows(I_2)("JAHR_WIEDERKEHR") Then
+            If Not IsDBNull(tb.Rows(I_2)("JAHR_WIEDERKEHR")) AndAlso CBool(tb.Rows(I_2)("JAHR_WIEDERKEHR")) Then
 
               Dim sDatePlaned As String
               sDatePlaned = tb.Rows(I_2)("DATUM_PLAN").ToString
@@ -187,7 +187,7 @@ Public Class C_Waldpflegevertrag
                 Dim FWJ_TARGET As String = dtFromTarget.Year.ToString
 
                 'Tag und Monat entnehmen und Neue Datum zusammensetzen
-                sDatePlaned = "" & CDate(tb.Rows(I_2)("DATUM_PLAN")).Day & "." & CDate(tb.Rows(I_2)("DATUM_PLAN")).Month & "." & FWJ_TARGET
+                sDatePlaned = "" & Math.Min(CDate(tb.Rows(I_2)("DATUM_PLAN")).Day, Date.DaysInMonth(dtFromTarget.Year, CDate(tb.Rows(I_2)("DATUM_PLAN")).Month)) & "." & CDate(tb.Rows(I_2)("DATUM_PLAN")).Month & "." & FWJ_TARGET
 
                 'UPDATE
                 sSql = "UPDATE WPV_PLAN " &
