@@ -289,7 +289,7 @@ Public Class C_WebApiLizenz
         Dim content As New StringContent(jsonData, System.Text.Encoding.UTF8, "application/json")
 
         Dim httpClient As New HttpClient()
-        AddMetadata(httpClient, "LogApp")
+        AddMetadata(httpClient, "LogWFSFlaeche")
 
         ' HttpPost
         Dim success As Boolean = False
