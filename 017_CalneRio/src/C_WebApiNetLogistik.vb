@@ -41,7 +41,7 @@ Public Class C_WebApiNetLogistik
             Dim jsonData As String = JsonConvert.SerializeObject(pData)
             Dim content As New StringContent(jsonData, System.Text.Encoding.UTF8, "application/json")
 
-            Dim _httpClientLocal As New HttpClient()
+            Using _httpClientLocal As New HttpClient()
             ' Sende POST-Anfrage
             Dim response As HttpResponseMessage = _httpClientLocal.PostAsync(pEndPoint, content).Result
 
@@ -52,6 +52,7 @@ Public Class C_WebApiNetLogistik
             Else
                 Console.WriteLine("Login failed: " & CInt(response.StatusCode))
             End If
+            End Using
         Catch ex As Exception
             Console.WriteLine("Error Login : " & ex.Message)
         End Try
@@ -169,7 +170,11 @@ Public Class C_WebApiNetLogistik
             Dim response As HttpResponseMessage = Await _httpClient.PostAsync(_endpoint, stringContent)
             Dim responseContent As String = Await response.Content.ReadAsStringAsync()
             Dim success = response.IsSuccessStatusCode
-            resultEvent = JsonConvert.DeserializeObject(Of ServiceResponse(Of PolterUploadResult))(responseContent)
+            If Not success Then
+                resultEvent = ServiceResponse(Of PolterUploadResult).ErrorResult($"HTTP {CInt(response.StatusCode)}: {responseContent}", "HTTP_ERROR")
+            Else
+                resultEvent = JsonConvert.DeserializeObject(Of ServiceResponse(Of PolterUploadResult))(responseContent)
+            End If
         Catch ex As Exception
             resultEvent = ServiceResponse(Of PolterUploadResult).ErrorResult($"Client error: {ex.Message}", "CLIENT_ERROR")
         End Try
