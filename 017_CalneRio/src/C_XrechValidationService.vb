@@ -89,6 +89,7 @@ Public Class C_XrechValidationService
         Dim pathXmlOutput As String = ""
         Dim pathHtmlOutput As String = ""
         Dim archive As ZipArchive = ZipFile.OpenRead(pathOutput)
+        Try
         ' Every .xml and .html entry is extracted, but only the last one of each kind is kept
         ' as the output path.
         For y As Integer = 0 To archive.Entries.Count - 1
@@ -109,10 +110,12 @@ Public Class C_XrechValidationService
                 End If
             End If
         Next
+        Finally
         ' The archive must be disposed before the zip is deleted, because while it is open the
         ' file is still in use and File.Delete fails.
         archive.Dispose()
         File.Delete(pathOutput)
+        End Try
         ' Parse Output and return result
         Dim valRes = New XrechValidationResult
         If File.Exists(pathHtmlOutput) Then
@@ -139,7 +142,7 @@ Public Class C_XrechValidationService
         ' Prepare request
         Dim url As String = getServiceUrl("/api/XRechnung")
         ' Http Client
-        Dim httpClient As New HttpClient
+        Using httpClient As New HttpClient
         ' Raises HttpClient's default limit of 100 seconds to five minutes. A request running
         ' longer ends in the CLI04 branch.
         httpClient.Timeout = TimeSpan.FromMinutes(5)
@@ -208,6 +211,7 @@ Public Class C_XrechValidationService
             result.Message = $"Unexpected error: {ex.Message}"
             result.ErrorCode = "CLI05"
         End Try
+        End Using
         Return result
     End Function
 
@@ -278,9 +282,9 @@ Public Class C_XrechValidationService
             .AppName = pAppName
             }
         Dim jsonContent As String = JsonConvert.SerializeObject(loginData)
-        Dim jsonPayload = New StringContent(jsonContent, System.Text.Encoding.UTF8, "application/json")
-        Dim httpClient = New HttpClient()
-        Dim response = httpClient.PostAsync(apiUrl, jsonPayload).Result
+        Using jsonPayload = New StringContent(jsonContent, System.Text.Encoding.UTF8, "application/json")
+        Using httpClient = New HttpClient()
+        Using response = httpClient.PostAsync(apiUrl, jsonPayload).Result
         If response.IsSuccessStatusCode Then
             Dim responseJson = response.Content.ReadAsStringAsync().Result
             Dim responseObj = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(responseJson)
@@ -292,6 +296,9 @@ Public Class C_XrechValidationService
             ' The caller then sends "Bearer " with no token.
             Console.WriteLine("Login failed: " & CInt(response.StatusCode))
         End If
+        End Using
+        End Using
+        End Using
         Return token
     End Function
 
