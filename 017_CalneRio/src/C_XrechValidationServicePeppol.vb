@@ -65,9 +65,9 @@ Public Class C_XrechValidationServicePeppol
         Dim validationResult As New XrechValidationResult
 
         Dim client As New WSDVSPortClient(WSDVSPortClient.EndpointConfiguration.WSDVSPort, serviceExternalEndPointUrl)
-        ' Create the request object
-        Dim vRequest As New RequestType With {.XML = XDocument.Load(pPathXml).ToString(), .VESID = pUblSchema, .displayLocale = "de"}
         Try
+            ' Create the request object
+            Dim vRequest As New RequestType With {.XML = XDocument.Load(pPathXml).ToString(), .VESID = pUblSchema, .displayLocale = "de"}
             ' Verwende die generierten WCF-Proxy-Klassen für die Kommunikation mit dem Webservice
             Dim vResponse As ResponseType = client.validate(vRequest)
 
@@ -110,6 +110,8 @@ Public Class C_XrechValidationServicePeppol
             ' Always close the client to release resources
             If client.State = ServiceModel.CommunicationState.Opened Then
                 client.Close()
+            ElseIf client.State = ServiceModel.CommunicationState.Faulted Then
+                client.Abort()
             End If
         End Try
 
