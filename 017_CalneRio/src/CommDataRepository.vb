@@ -190,9 +190,10 @@ Public Class CommDataRepository
         Dim inp As New F_InputBox()
         Dim inpVal As String = ""
         ' Cancelling the box or entering nothing returns an empty list without querying.
-        If Not inp.Run("", "Volltextsuche$", inpVal, "") Then Return lstIds
-        If inpVal = "" Then Return lstIds
+        Dim inpOk As Boolean = inp.Run("", "Volltextsuche$", inpVal, "")
         inp.Dispose()
+        If Not inpOk Then Return lstIds
+        If inpVal = "" Then Return lstIds
 
         Dim fromArt As String = ""
         Dim likeArt As String = ""
