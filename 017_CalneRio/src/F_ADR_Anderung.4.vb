@@ -237,6 +237,10 @@ Partial Public Class F_ADR_Anderung
         EnableButtons(True)
     End Sub
     Private Sub gvGebuhren_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvGebuhren.FocusedRowChanged
+        If bbiSpeichern.Enabled = True Then
+            Exit Sub
+        End If
+
         Dim aRow As DataRow
         aRow = gvGebuhren.GetDataRow(gvGebuhren.FocusedRowHandle)
         If gvGebuhren.FocusedRowHandle < 0 Then
