@@ -236,6 +236,8 @@ Partial Public Class F_ADR_Anderung
             'Bundesland
             If dt.Rows(0)("ID_T_BUNDESLAND").ToString = "" Then
                 uchBundesland.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
+                uchBundesland.Value = ""
+                uchBundesland.ValueLong = ""
                 Call uchBundesland_ValueChanged()
             Else
                 uchBundesland.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
