@@ -180,7 +180,7 @@ Partial Public Class F_ADR_Anderung
                                " FROM T_NETTOTAGE" &
                                " WHERE ISNULL(UNZULASSIG,0) = 0 ORDER BY LDNR "
         Dim GridID As Integer
-        If C_Position.GridHelp(Me, ucnNettoTage.ValueCaption, GridID, StrSQL) Then
+        If C_Position.GridHelp(Me, ucnNettoTageKreditor.ValueCaption, GridID, StrSQL) Then
             ucnNettoTageKreditor.Tag = GridID.ToString
             Dim dtNetto As DataTable = C_Data.Table("SELECT ID, NETTOTAGE,SKONTOTAGE1, SKONTO1, SKONTOTAGE2, SKONTO2 FROM T_NETTOTAGE WHERE ID = " & GridID)
             ucnNettoTageKreditor.Value = dtNetto.Rows(0).Item("NETTOTAGE").ToString
