@@ -96,8 +96,8 @@ Partial Public Class F_A_CustStrings
         Dim MyWarning As String = ""
         Dim FirstCaption As String = ""
         myTable = C_Data.Table(table)
-        ' Expects at least one CONTROLS row for this string; Rows(0) throws on an empty result.
-        FirstCaption = myTable.Rows(0)("BTN_CAPTION").ToString
+        ' Takes the caption of the first CONTROLS row for this string; stays empty when there is none.
+        If myTable.Rows.Count > 0 Then FirstCaption = myTable.Rows(0)("BTN_CAPTION").ToString
         For i = 0 To myTable.Rows.Count - 1
             ' Puts one form caption per line, so forms A and B give "A" newline "B".
             MyWarning = MyWarning & IIf(MyWarning = "", "", vbNewLine) & myTable.Rows(i)("FORM_CAPTION").ToString
