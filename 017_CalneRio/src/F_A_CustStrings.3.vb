@@ -38,7 +38,9 @@ Partial Public Class F_A_CustStrings
                        " STRING_CUST_LV_" & WfpLocCore.C_Loc.Language & " = NULL " &
                        " WHERE ID = 0" & IdStrings)
 
+            bolChange = True
             RefreshData()
+            RefreshLabels()
             EnableButtons(True)
         End If
     End Sub
