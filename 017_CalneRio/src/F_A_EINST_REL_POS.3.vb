@@ -85,12 +85,16 @@ Partial Public Class F_A_EINST_REL_POS
         With C_Data.Table(SQL)
             If .Rows.Count > 0 Then
 
-                ' When no row is found, the four text fields keep the values of the previously
-                ' shown row.
                 uctStringFix.Value = .Rows(0)("STRING_FIX_" & C_Loc.Language).ToString
                 uctStringCust.Value = .Rows(0)("STRING_CUST_" & C_Loc.Language).ToString
                 uctStringCustKurz.Value = .Rows(0)("STRING_CUST_KURZ_" & C_Loc.Language).ToString
                 uctStringCustLv.Value = .Rows(0)("STRING_CUST_LV_" & C_Loc.Language).ToString
+            Else
+                ' When no row is found, the four text fields are cleared.
+                uctStringFix.Value = ""
+                uctStringCust.Value = ""
+                uctStringCustKurz.Value = ""
+                uctStringCustLv.Value = ""
             End If
         End With
 
