@@ -217,8 +217,10 @@ Partial Public Class F_A_GEO_TYP_OBJECT
             uctFieldNamePhysical.Value = ""
             uctDataType.Value = ""
             uccIst_FK.ValueChecked = False
+            uccIstTabelle.ValueChecked = False
             uctFK_Typ_T_GEO_TYP_RELTABLE.Value = ""
             uctFK_Name_T_GEO_TYP_RELTABLE.Value = ""
+            uctFkTabelleName.Value = ""
             ucnLDNR.Value = ""
             uccPflicht.ValueChecked = False
             uccIstSystem.ValueChecked = False
