@@ -60,7 +60,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
                       C_Data.ParBindInt32("ID_ACL", C_SharedData.ID_ACL),
                       C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User),
                       C_Data.ParBindInt32("ID_USERS_ANDERUNG", C_SharedData.ID_User),
-                      C_Data.ParBindNVarCh("BEMERKUNG", ucrBemerkungKopf.ValueMaxLenght, If(ucrBemerkungKopf.Value <> "", ucrBemerkungKopf.Value.Replace("'", "''"), Nothing))}).Rows(0).Item(0)
+                      C_Data.ParBindNVarCh("BEMERKUNG", ucrBemerkungKopf.ValueMaxLenght, If(ucrBemerkungKopf.Value <> "", ucrBemerkungKopf.Value, Nothing))}).Rows(0).Item(0)
 
                         C_Data.Commit()
                     Catch ex As Exception
@@ -265,7 +265,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
                       C_Data.ParBindDec("PFLICHT", 1, 0, IIf(uccPflicht.ValueChecked, 1, 0)),
                       C_Data.ParBindDec("LDNR", 10, 0, IIf(ucnLDNR.Value = "", Nothing, ucnLDNR.Value)),
                        C_Data.ParBindDec("IST_SYSTEM", 1, 0, IIf(uccIstSystem.ValueChecked, 1, 0)),
-                      C_Data.ParBindNVarCh("BEMERKUNG", ucrBemerkungField.ValueMaxLenght, If(ucrBemerkungField.Value <> "", ucrBemerkungField.Value.Replace("'", "''"), Nothing))}).Rows(0).Item(0)
+                      C_Data.ParBindNVarCh("BEMERKUNG", ucrBemerkungField.ValueMaxLenght, If(ucrBemerkungField.Value <> "", ucrBemerkungField.Value, Nothing))}).Rows(0).Item(0)
 
                         C_Data.Commit()
                     Catch ex As Exception
