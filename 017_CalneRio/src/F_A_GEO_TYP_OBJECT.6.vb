@@ -204,7 +204,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
     Private Sub CreateFKName()
         If uccIst_FK.ValueChecked AndAlso uctFieldNamePhysical.Value <> "" AndAlso CheckTyp_T_GEO_TYP_RELTABLE() Then
 
-            uctFK_Name_T_GEO_TYP_RELTABLE.Value = "FK_" + uctTableNamePhysical_prefix.Value + uctTableNamePhysical.Value + "_T_GEO_TYP_RELTABLE_" + uctFieldNamePhysical.Value.Remove(0, 3)
+            uctFK_Name_T_GEO_TYP_RELTABLE.Value = "FK_" + uctTableNamePhysical_prefix.Value + uctTableNamePhysical.Value + "_T_GEO_TYP_RELTABLE_" + uctFieldNamePhysical.Value.Substring(Math.Min(3, uctFieldNamePhysical.Value.Length))
         ElseIf uccIstTabelle.ValueChecked AndAlso uctFieldNamePhysical.Value <> "" AndAlso CheckTabelle() Then
             uctFkTabelleName.Value = "FK_" + uctTableNamePhysical_prefix.Value + uctTableNamePhysical.Value + "_" + uctFieldNamePhysical.Value
         Else
@@ -230,7 +230,7 @@ Partial Public Class F_A_GEO_TYP_OBJECT
                 + " WHERE ID_GEO_TYP_OBJECT_TABLE=" & IdGeoTypObject_TABLE & " AND GEO_TYP_OBJECT_FIELD.FIELD_NAME_PHYSICAL LIKE 'ID_" _
                 + uchTGeoTabelle.ValueLong.Replace("'", "''") + "%'")
 
-        If zTable.Rows.Count > 0 Then
+        If zTable.Rows.Count > 0 AndAlso zTable.Rows(0)("COUNT").ToString() <> "0" Then
 
             FieldOrder = IIf(zTable.Rows(0)("COUNT").ToString() = "0", "", zTable.Rows(0)("COUNT").ToString())
             uctFieldNamePhysical.Value = uchTGeoTabelle.ValueLong + "_" + FieldOrder
