@@ -70,7 +70,7 @@ Partial Public Class F_A_GEPLANTE_AUFGABEN
         Try
             ' Constructing a ServiceController does not check that the service exists. Reading
             ' Status throws if it is missing, which lands in the Catch.
-            Dim service As New ServiceProcess.ServiceController(Me.ServiceName)
+            Using service As New ServiceProcess.ServiceController(Me.ServiceName)
             If service.Status = ServiceProcess.ServiceControllerStatus.Running Then
 
                 bbiServiceInfo.Caption = "ObneZo_WinService " & tmp("953")
@@ -90,6 +90,7 @@ Partial Public Class F_A_GEPLANTE_AUFGABEN
                 bbiServiceInfo.Caption = "ObneZo_WinService " & tmp("956")
 
             End If
+            End Using
 
 
         Catch ex As Exception
