@@ -390,7 +390,7 @@ Partial Public Class F_A_GEPLANTE_AUFGABEN
             End If
 
             If dateLeaveControll.Day <> teNachste.Time.Day Then
-                deNachste.DateTime = deNachste.DateTime.AddDays(teNachste.Time.Day - dateLeaveControll.Day)
+                deNachste.DateTime = deNachste.DateTime.AddDays((teNachste.Time.Date - dateLeaveControll.Date).Days)
             End If
             If ucnTage.Value <> "" AndAlso CDbl(ucnTage.Value) <> 0 Then
                 deNachste.DateTime = deNachste.DateTime.AddDays(ucnTage.Value)
