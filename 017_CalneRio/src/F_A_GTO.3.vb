@@ -182,14 +182,15 @@ Partial Public Class F_A_GTO
         ' ribbon.
         rpgInfo.Visible = bbiInfo.Visibility = BarItemVisibility.Always
         rpgDokumenten.Visible = xtcGTO.SelectedTabPage.Name = xtpDoc.Name
-        rpgAktionen.Visible = xtcGTO.SelectedTabPage.Name <> xtpDoc.Name Or xtcGTO.SelectedTabPage.Name <> xtpKarte.Name
+        rpgAktionen.Visible = xtcGTO.SelectedTabPage.Name <> xtpDoc.Name And xtcGTO.SelectedTabPage.Name <> xtpKarte.Name
 
         ' A reminder can only be set while editing, and only on the journal tab.
         bbiErinnTermin.Enabled = Not pValue
         bbiErinnTermin.Visibility = IIf(xtcGTO.SelectedTabPage.Name = xtpJournal.Name, BarItemVisibility.Always, BarItemVisibility.Never)
 
-        bbiGeoShapeImport.Enabled = bbiKMLFlaeche.Enabled = pValue
-        bbiGeoBeschreibung.Enabled = bbiKMLFlaeche.Enabled = pValue
+        bbiKMLFlaeche.Enabled = pValue
+        bbiGeoShapeImport.Enabled = pValue
+        bbiGeoBeschreibung.Enabled = pValue
         bbiKMLFlaeche.Visibility = IIf(xtcGTO.SelectedTabPage.Name = xtpKarte.Name, BarItemVisibility.Always, BarItemVisibility.Never)
         bbiGeoShapeImport.Visibility = bbiKMLFlaeche.Visibility
         bbiGeoBeschreibung.Visibility = bbiKMLFlaeche.Visibility
