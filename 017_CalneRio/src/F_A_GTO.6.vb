@@ -90,8 +90,7 @@ Partial Public Class F_A_GTO
                         strSql += "," & alValue(i)(1)
                     Next
                     strSql += ") "
-                    C_Data.ExecuteSQL(strSql)
-                    IdGTO = C_Data.Table("SELECT MAX(ID) FROM " & TableName).Rows(0).Item(0)
+                    IdGTO = C_Data.Table(strSql & "; SELECT CAST(SCOPE_IDENTITY() AS INT)").Rows(0).Item(0)
                 Else
                     strSql = "UPDATE " & TableName & " SET ID_USERS_ANDERUNG = " & C_SharedData.ID_User
                     For i = 0 To alValue.Count - 1
@@ -137,21 +136,22 @@ Partial Public Class F_A_GTO
         Dim ID As Integer
         If gcJournal.FocusedView Is gcJournal.Views(0) Then
             ID = gvJournal.GetDataRow(gvJournal.FocusedRowHandle)("ID").ToString
-            C_Data.ExecuteSQL(" DELETE FROM GEO_GTO_JOURNAL_DOKUMENTE" _
-                           & " WHERE GEO_GTO_JOURNAL_DOKUMENTE.ID_GEO_GTO_JOURNAL IN (" & ID & ")")
             Dim objScheduler = c_mdi.MDIFormGet("F_SCHEDULER", 0)
             If objScheduler IsNot Nothing Then
                 DirectCast(objScheduler, F_Scheduler).DeleteJournalAppointment("GTO_JOURNAL", ID_Journal)
             End If
             If GEO_GTO_JOURNAL(ID) = True Then
+                ' Open copies of the entry's documents are dropped, so closing writes none back.
+                For Each drDok As DataRow In gvJournal.GetFocusedDataRow.GetChildRows(gvJournal.GetFocusedDataRow.Table.ChildRelations(0))
+                    For i As Integer = alOpenFile.Count - 1 To 0 Step -1
+                        If alOpenFile(i)(2) = drDok("ID") AndAlso alOpenFile(i)(3) = "GEO_GTO_JOURNAL_DOCUMENT" Then alOpenFile.Remove(alOpenFile(i))
+                    Next
+                Next
                 gvJournal.GetFocusedDataRow.Delete()
                 Application.DoEvents()
                 Dim row As DataRow = gvJournal.GetDataRow(gvJournal.FocusedRowHandle)
                 If gvJournal.FocusedRowHandle < 0 Then ID = 0 Else ID = row("ID").ToString
                 row = Nothing
-                For i As Integer = alOpenFile.Count - 1 To 0 Step -1
-                    If alOpenFile(i)(2) = ID Then alOpenFile.Remove(alOpenFile(i))
-                Next
                 RefreshJournal(ID)
                 EnableButtons(True)
             End If
@@ -160,12 +160,12 @@ Partial Public Class F_A_GTO
             If GridView.FocusedRowHandle >= 0 Then
                 ID = GridView.GetDataRow(GridView.FocusedRowHandle)("ID").ToString
                 If GEO_GTO_JOURNAL_DOK(ID) = True Then
+                    For i As Integer = alOpenFile.Count - 1 To 0 Step -1
+                        If alOpenFile(i)(2) = ID AndAlso alOpenFile(i)(3) = "GEO_GTO_JOURNAL_DOCUMENT" Then alOpenFile.Remove(alOpenFile(i))
+                    Next
                     Dim row As DataRow = gvJournal.GetDataRow(gvJournal.FocusedRowHandle)
                     If gvJournal.FocusedRowHandle < 0 Then ID = 0 Else ID = row("ID").ToString
                     row = Nothing
-                    For i As Integer = alOpenFile.Count - 1 To 0 Step -1
-                        If alOpenFile(i)(2) = ID Then alOpenFile.Remove(alOpenFile(i))
-                    Next
                 End If
                 RefreshJournal(ID)
                 EnableButtons(True)
@@ -177,6 +177,8 @@ Partial Public Class F_A_GTO
         GEO_GTO_JOURNAL = False
         If C_MssgBox.Meldung("SI-GL-01", ucMssgBoxTyp.Frage, "", "") = MsgBoxResult.Yes Then
             Try
+                C_Data.ExecuteSQL(" DELETE FROM GEO_GTO_JOURNAL_DOKUMENTE" _
+                               & " WHERE GEO_GTO_JOURNAL_DOKUMENTE.ID_GEO_GTO_JOURNAL IN (" & ID & ")")
                 C_Data.ExecuteSQL("wfp_GEO_GTO_JOURNAL_DEL", New SqlParameter() {C_Data.ParBindInt32("ID", ID)})
                 Return True
             Catch ex As Exception
