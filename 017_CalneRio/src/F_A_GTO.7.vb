@@ -301,7 +301,7 @@ Partial Public Class F_A_GTO
                 ' Entries whose row ID matches are dropped, so closing does not write a copy back
                 ' to a deleted row.
                 For i As Integer = alOpenFile.Count - 1 To 0 Step -1
-                    If alOpenFile(i)(2) = ID Then
+                    If alOpenFile(i)(2) = ID AndAlso alOpenFile(i)(3) = "GEO_GTO_DOCUMENT" Then
                         alOpenFile.Remove(alOpenFile(i))
                     End If
                 Next
@@ -366,11 +366,14 @@ Partial Public Class F_A_GTO
                     ' The scaled copy keeps the original file name but goes to the temp folder. On
                     ' success, strFilePath is changed by reference to point at it.
                     Dim strFileNewPath As String = WindowsTempPath & fi.Name
-                    Dim img As Image = Image.FromStream(New FileStream(strFilePath, FileMode.Open, FileAccess.Read))
+                    Using fsImg As New FileStream(strFilePath, FileMode.Open, FileAccess.Read), img As Image = Image.FromStream(fsImg)
 
-                    'Bild verkleinern und in Transfer File speichern
-                    'File verkleinern
-                    ResizeImage(img, New Size(2560, 1920), True).Save(strFileNewPath, GetImageFormat(img))
+                        'Bild verkleinern und in Transfer File speichern
+                        'File verkleinern
+                        Using imgRes As Image = ResizeImage(img, New Size(2560, 1920), True)
+                            imgRes.Save(strFileNewPath, GetImageFormat(img))
+                        End Using
+                    End Using
                     Dim fiRes As FileInfo = New FileInfo(strFileNewPath)
 
                     ' Scaling alone may not bring the file under the limit, and in that case it is
