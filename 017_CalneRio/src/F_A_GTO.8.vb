@@ -144,7 +144,7 @@ Partial Public Class F_A_GTO
                     End If
                     ' Datei in Path schreiben.
                     Dim file As New IO.FileStream(strFile, IO.FileMode.Create, IO.FileAccess.Write)
-                    file.Write(bteDate, 0, UBound(bteDate) - 1)
+                    file.Write(bteDate, 0, bteDate.Length)
                     file.Close()
 
 
