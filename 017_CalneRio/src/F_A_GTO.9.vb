@@ -54,7 +54,7 @@ Partial Public Class F_A_GTO
             fDlg.FileName = "Kartenausdruck"
 
             ' When ToImage returns Nothing, no save dialog is shown and nothing is reported.
-            Dim imagePNG As System.Drawing.Image = MapControl.ToImage
+            Using imagePNG As System.Drawing.Image = MapControl.ToImage
 
             If imagePNG Is Nothing = False Then
                 If fDlg.ShowDialog = DialogResult.OK Then
@@ -62,6 +62,7 @@ Partial Public Class F_A_GTO
                     C_MssgBox.Meldung("IN-GM-04{" & fDlg.FileName & "}", LanviVo.ucMssgBoxTyp.Inform, "", "")
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             ' Rendering, dialog and file-write errors all end here, with the exception text on a
