@@ -215,7 +215,7 @@ Partial Public Class F_A_GTO_Map
         RefreshGmap()
     End Sub
     Private Function ColumnGridCaption(ByVal pGridColumnByRef As GridColumn) As Boolean
-        Dim foundField = lFields.FirstOrDefault(Function(fi) fi.Tag = pGridColumnByRef.FieldName)
+        Dim foundField = lFields.FirstOrDefault(Function(fi) fi.TagParent = pGridColumnByRef.FieldName)
         If foundField Is Nothing Then
             Return False
         Else
@@ -408,8 +408,8 @@ Partial Public Class F_A_GTO_Map
                 ' The position IDs must be read before the GEO_GTO_KARTE rows are deleted, because
                 ' those rows are the only link to them. The transaction makes all deletes succeed
                 ' or none.
-                Dim tbl As DataTable = C_Data.Table($"SELECT ID_GEO_POSITION FROM GEO_GTO_KARTE WHERE GTO_ID =0{pId}")
-                C_Data.ExecuteSQL($"DELETE GEO_GTO_KARTE WHERE GTO_ID =0{pId}")
+                Dim tbl As DataTable = C_Data.Table($"SELECT ID_GEO_POSITION FROM GEO_GTO_KARTE WHERE GTO_ID =0{pId} AND GTO_TABLE_NAME = @GTO_TABLE_NAME", C_Data.ParBindNVarCh("GTO_TABLE_NAME", 50, TableName))
+                C_Data.ExecuteSQL($"DELETE GEO_GTO_KARTE WHERE GTO_ID =0{pId} AND GTO_TABLE_NAME = @GTO_TABLE_NAME", C_Data.ParBindNVarCh("GTO_TABLE_NAME", 50, TableName))
                 For i As Integer = 0 To tbl.Rows.Count - 1
                     C_Data.ExecuteSQL("DELETE FROM GEO_POSITION WHERE ID =0" & tbl.Rows(i)(0))
                 Next

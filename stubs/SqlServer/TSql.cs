@@ -235,6 +235,8 @@ namespace Microsoft.Data.SqlClient
             s = TempTables(s, lits);
             s = StuffForXmlPath(s);
             s = Regex.Replace(s, @"\bTRUNCATE\s+TABLE\b", "DELETE FROM", I);
+            // DELETE t WHERE ...: T-SQL may leave out the FROM after DELETE.
+            s = Regex.Replace(s, @"\bDELETE\s+(?!FROM\b)([\w""]+)\s+WHERE\b", "DELETE FROM $1 WHERE", I);
             s = Top(s);
             // A trigger (db/, in SQLite's form) keeps its body's statements together.
             if (!Regex.IsMatch(s, @"^\s*CREATE\s+TRIGGER\b", I)) s = string.Join(";", Statements(s, null, new int[1]));
