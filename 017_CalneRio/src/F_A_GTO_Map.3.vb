@@ -205,10 +205,10 @@ Partial Public Class F_A_GTO_Map
         ' Any failure, including while writing the file, is reported in a message instead of
         ' propagating.
         Try
-            Dim SaveFileDialog1 = New SaveFileDialog()
+            Using SaveFileDialog1 = New SaveFileDialog()
             SaveFileDialog1.Filter = "PNG (*.png)|*.png"
             SaveFileDialog1.FileName = "Kartenausdruck"
-            Dim nmen_printimage = MapControl.ToImage
+            Using nmen_printimage = MapControl.ToImage
 
             ' If ToImage yields Nothing, no dialog is shown.
             If nmen_printimage IsNot Nothing Then
@@ -218,6 +218,8 @@ Partial Public Class F_A_GTO_Map
                     C_MssgBox.Meldung("IN-GM-04{" & SaveFileDialog1.FileName & "}", ucMssgBoxTyp.Info, "", "")
                 End If
             End If
+            End Using
+            End Using
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GM-01{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Error, "", "")
         End Try
@@ -274,6 +276,7 @@ Partial Public Class F_A_GTO_Map
 
     Private Sub gmcGMap_OnMarkerClick(item As GMapMarker, e As MouseEventArgs) Handles ucMap.Map_OnMarkerClick
         If e.Button = MouseButtons.Right Then
+            If bolReadOnly Then Exit Sub
             If AllowDeleteGeoObject(item.Tag) Then
                 If C_MssgBox.Meldung("SI-GM-04", LanviVo.ucMssgBoxTyp.Question, "", "") = MsgBoxResult.Yes Then
                     gOverlay.Markers.Remove(item)
