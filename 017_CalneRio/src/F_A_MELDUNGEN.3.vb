@@ -18,6 +18,8 @@ Partial Public Class F_A_MELDUNGEN
         Dim dtDat As DataTable
         Dim i As Integer
 
+        gvMeldungen.CloseEditor()
+        gvMeldungen.UpdateCurrentRow()
         dtDat = CType(gcMeldungen.DataSource, DataTable)
 
         WaitCursor.Show(Me)
@@ -101,7 +103,7 @@ Partial Public Class F_A_MELDUNGEN
         ' same message can be focused again. Negative handles are not data rows, so 0 is passed
         ' instead.
         If gvMeldungen.FocusedRowHandle >= 0 Then
-            RefreshGrid(CInt(CType(gcMeldungen.DataSource, DataTable).Rows(gvMeldungen.FocusedRowHandle)("ID").ToString))
+            RefreshGrid(CInt(gvMeldungen.GetDataRow(gvMeldungen.FocusedRowHandle)("ID").ToString))
         Else
             RefreshGrid(0)
         End If
@@ -136,8 +138,10 @@ Partial Public Class F_A_MELDUNGEN
 
             Case "ID"
                 gvMeldungen.Columns("ID").OptionsColumn.AllowEdit = False
+                e.Cancel = True
             Case "NUMMER"
                 gvMeldungen.Columns("NUMMER").OptionsColumn.AllowEdit = False
+                e.Cancel = True
         End Select
 
     End Sub
