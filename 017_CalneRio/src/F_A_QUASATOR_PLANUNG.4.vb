@@ -45,20 +45,22 @@ Partial Public Class F_A_QUASATOR_PLANUNG
             Dim sSQLGeo As String = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID")).GetSQL_Geometry_Line(lstPoint)
 
             If Not IsNumeric(sIDGEO) Then
-                ' The new row is tied to the site. IDENT_CURRENT returns its ID, which the
+                ' The new row is tied to the site. SCOPE_IDENTITY returns its ID, which the
                 ' position link below needs.
-                sIDGEO = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  VALUES ( " & pIdGemarkung & " ,'LINESTRING'  ) SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString
+                sIDGEO = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  VALUES ( " & pIdGemarkung & " ,'LINESTRING'  ) SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
             End If
 
             ' Prefixing 0 keeps the SQL valid when the ID is empty, and it leaves a numeric ID
             ' unchanged: "0" & "42" gives 042, which is 42.
             Dim dtCheck As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE ID=0" & sIDGEO)
             ' An empty value means the row has no geometry linked yet. Only then is a position
-            ' inserted. A line that already has one keeps its stored geometry.
+            ' inserted. A line that already has one gets that position overwritten.
             If dtCheck.Rows(0)(0).ToString = "" Then
-                ' Both statements run in one batch, so IDENT_CURRENT('GEO_POSITION') yields the
+                ' Both statements run in one batch, so SCOPE_IDENTITY() yields the
                 ' position inserted just before the UPDATE.
-                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & sIDGEO)
+                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & sIDGEO)
+            Else
+                C_Data.ExecuteSQL("UPDATE GEO_POSITION SET  ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " ,  DATUM_ANDERUNG = GETDATE() ,   GEO = " & sSQLGeo & " WHERE ID =0" & dtCheck.Rows(0)(0).ToString)
             End If
 
         Next
@@ -94,12 +96,14 @@ Partial Public Class F_A_QUASATOR_PLANUNG
             Dim sSQLGeo As String = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID")).GetSQL_Geometry_Polygon(lstPoint)
 
             If Not IsNumeric(sIDGEO) Then
-                sIDGEO = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  VALUES ( " & pIdGemarkung & " ,'POLYGON'  ) SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString
+                sIDGEO = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  VALUES ( " & pIdGemarkung & " ,'POLYGON'  ) SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
             End If
 
             Dim dtCheck As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE ID=0" & sIDGEO)
             If dtCheck.Rows(0)(0).ToString = "" Then
-                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & sIDGEO)
+                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & sIDGEO)
+            Else
+                C_Data.ExecuteSQL("UPDATE GEO_POSITION SET  ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " ,  DATUM_ANDERUNG = GETDATE() ,   GEO = " & sSQLGeo & " WHERE ID =0" & dtCheck.Rows(0)(0).ToString)
             End If
         Next
 
@@ -133,14 +137,14 @@ Partial Public Class F_A_QUASATOR_PLANUNG
                 ' update to rows of this site.
                 C_Data.ExecuteSQL(" UPDATE T_QUASATOR_GEO SET  TYP='" & sTyp & "',  INFO =" & IIf(gOverlay.Markers(i).ToolTipText = "", "NULL", "'" & Replace(gOverlay.Markers(i).ToolTipText, "'", "''") & "'") & " WHERE ID =0" & sIDGeo & " AND ID_T_QUASATOR=0" & pIdGemarkung)
             Else
-                sIDGeo = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP, INFO )  VALUES ( " & pIdGemarkung & " ,'" & sTyp & "', " & IIf(gOverlay.Markers(i).ToolTipText = "", "NULL", "'" & Replace(gOverlay.Markers(i).ToolTipText, "'", "''") & "'") & " ) SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString
+                sIDGeo = C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP, INFO )  VALUES ( " & pIdGemarkung & " ,'" & sTyp & "', " & IIf(gOverlay.Markers(i).ToolTipText = "", "NULL", "'" & Replace(gOverlay.Markers(i).ToolTipText, "'", "''") & "'") & " ) SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
             End If
 
             Dim dtCheck As DataTable = C_Data.Table("SELECT ID_GEO_POSITION FROM T_QUASATOR_GEO WHERE ID=0" & sIDGeo)
             If dtCheck.Rows(0)(0).ToString = "" Then
-                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & sIDGeo)
+                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sSQLGeo & ") UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & sIDGeo)
             Else
-                ' Unlike lines and polygons, a marker with a linked position gets that position
+                ' Like lines and polygons, a marker with a linked position gets that position
                 ' overwritten with its current location.
                 C_Data.ExecuteSQL("UPDATE GEO_POSITION SET  ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " ,  DATUM_ANDERUNG = GETDATE() ,   GEO = " & sSQLGeo & " WHERE ID =0" & dtCheck.Rows(0)(0).ToString)
             End If
