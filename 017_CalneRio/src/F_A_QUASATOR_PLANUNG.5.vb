@@ -59,9 +59,9 @@ Partial Public Class F_A_QUASATOR_PLANUNG
                     End If
                 Next
 
-                ' A WKT polygon ring must end on its start point. Only Point_X of the last and
-                ' first vertex is compared before the first vertex is appended.
-                If (gpLNew(0).Point_X <> gpLNew(gpLNew.Count - 1).Point_X) Then
+                ' A WKT polygon ring must end on its start point. Point_X and Point_Y of the last
+                ' and first vertex are compared before the first vertex is appended.
+                If (gpLNew(0).Point_X <> gpLNew(gpLNew.Count - 1).Point_X) OrElse (gpLNew(0).Point_Y <> gpLNew(gpLNew.Count - 1).Point_Y) Then
                     gpLNew.Add(gpLNew(0))
                 End If
 
@@ -149,6 +149,7 @@ Partial Public Class F_A_QUASATOR_PLANUNG
                         Dim fInputBox As New F_InputBox
                         ' Cancelling the input box places nothing.
                         If fInputBox.Run("POI-Information zu: " & CalcGMS(iLatD) & " , " & CalcGMS(iLngD), ColString.Item("1240"), sTooltip, "") = False Then
+                            fInputBox.Dispose()
                             Exit Sub
                         End If
                         fInputBox.Dispose()
@@ -293,14 +294,14 @@ Partial Public Class F_A_QUASATOR_PLANUNG
         Dim lWhole, lMin As Integer
         Dim dRest, lSeg As Double
 
-        ' Int floors toward negative infinity. For 8.7625 the result is 8° 45' 45''; for -8.5 it
-        ' is -9° 30' 0''.
-        lWhole = CInt(Int(pDec))
-        dRest = pDec - lWhole
+        ' The absolute value is split and the sign is put in front. For 8.7625 the result is
+        ' 8° 45' 45''; for -8.5 it is -8° 30' 0''.
+        lWhole = CInt(Int(Math.Abs(pDec)))
+        dRest = Math.Abs(pDec) - lWhole
         lMin = CInt(Int(dRest * 60))
         dRest = (((dRest * 60) - lMin) * 60)
         lSeg = Math.Round(dRest, 2, MidpointRounding.AwayFromZero)
-        sAns = lWhole & "° " & lMin & "' " & lSeg & "''"
+        sAns = If(pDec < 0, "-", "") & lWhole & "° " & lMin & "' " & lSeg & "''"
 
         Return sAns
     End Function
@@ -359,19 +360,21 @@ Partial Public Class F_A_QUASATOR_PLANUNG
 
     Private Sub bbiExportMap_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiExportMap.ItemClick
         Try
-            Dim dialog As New SaveFileDialog
-            dialog.Filter = "PNG (*.png)|*.png"
-            dialog.FileName = "Kartenausdruck"
-            ' ToImage can return Nothing, in which case no dialog is shown. Any failure, including
-            ' Save, is reported as FE-GM-01 with the exception text.
-            Dim Bild = gmcGMap.ToImage
-            If Bild IsNot Nothing Then
-                'and save it
-                If dialog.ShowDialog = DialogResult.OK Then
-                    Bild.Save(dialog.FileName)
-                    C_MssgBox.Meldung("IN-GM-04{" & dialog.FileName & "}", ucMssgBoxTyp.Information, "", "")
-                End If
-            End If
+            Using dialog As New SaveFileDialog
+                dialog.Filter = "PNG (*.png)|*.png"
+                dialog.FileName = "Kartenausdruck"
+                ' ToImage can return Nothing, in which case no dialog is shown. Any failure, including
+                ' Save, is reported as FE-GM-01 with the exception text.
+                Using Bild = gmcGMap.ToImage
+                    If Bild IsNot Nothing Then
+                        'and save it
+                        If dialog.ShowDialog = DialogResult.OK Then
+                            Bild.Save(dialog.FileName)
+                            C_MssgBox.Meldung("IN-GM-04{" & dialog.FileName & "}", ucMssgBoxTyp.Information, "", "")
+                        End If
+                    End If
+                End Using
+            End Using
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GM-01{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.Exclamation, "", "")
         End Try
