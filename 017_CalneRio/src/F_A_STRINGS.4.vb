@@ -10,6 +10,8 @@ Partial Public Class F_A_STRINGS
 	Private Sub bbiSpeichern_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSpeichern.ItemClick
 
 		'Daten sichern
+		gvString.CloseEditor()
+		gvString.UpdateCurrentRow()
 		Dim dt As DataTable = gcString.DataSource
 
 		WaitCursor.Show(Me)
@@ -74,7 +76,7 @@ Partial Public Class F_A_STRINGS
 										  "STRING_FIX_IT=" & IIf(dt.Rows(RowCount)("STRING_FIX_IT").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_FIX_IT").ToString, "'", "''") & "'") & "," &
 										  "STRING_CUST_IT=" & IIf(dt.Rows(RowCount)("STRING_CUST_IT").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_CUST_IT").ToString, "'", "''") & "'") & "," &
 										  "STRING_CUST_KURZ_IT=" & IIf(dt.Rows(RowCount)("STRING_CUST_KURZ_IT").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_CUST_KURZ_IT").ToString, "'", "''") & "'") & "," &
-										  "STRING_CUST_LV_IT=" & IIf(dt.Rows(RowCount)("STRING_CUST_LV_IT").ToString = "", "NULL", "'" & Replace(dt.Rows(RowCount)("STRING_CUST_LV_IT").ToString, "'", "''") & "'") & "," &
+										  "STRING_CUST_LV_IT=" & IIf(dt.Rows(RowCount)("STRING_CUST_LV_IT").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_CUST_LV_IT").ToString, "'", "''") & "'") & "," &
 										  "STRING_FIX_PL=" & IIf(dt.Rows(RowCount)("STRING_FIX_PL").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_FIX_PL").ToString, "'", "''") & "'") & "," &
 										  "STRING_CUST_PL=" & IIf(dt.Rows(RowCount)("STRING_CUST_PL").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_CUST_PL").ToString, "'", "''") & "'") & "," &
 										  "STRING_CUST_KURZ_PL=" & IIf(dt.Rows(RowCount)("STRING_CUST_KURZ_PL").ToString = "", "NULL", "N'" & Replace(dt.Rows(RowCount)("STRING_CUST_KURZ_PL").ToString, "'", "''") & "'") & "," &
