@@ -41,6 +41,7 @@ Partial Public Class F_A_STRINGS
             Case "STRING_FIX_FR" : gvString.Columns("STRING_FIX_FR").OptionsColumn.AllowEdit = False
             Case "TYPKURZ" : gvString.Columns("TYPKURZ").OptionsColumn.AllowEdit = False
         End Select
+        If Not gvString.FocusedColumn.OptionsColumn.AllowEdit Then e.Cancel = True
     End Sub
 
     Private Sub rgCountry_SelectedIndexChanged(sender As Object, e As EventArgs) Handles rgCountry.SelectedIndexChanged
