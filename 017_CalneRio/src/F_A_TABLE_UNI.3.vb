@@ -432,8 +432,8 @@ Partial Public Class F_A_TABLE_UNI
 
     Private Sub uctNummer_ValueKeyPress(ByRef e As System.Windows.Forms.KeyPressEventArgs) Handles uctTabelleNummer.ValueKeyPress
         Select Case e.KeyChar
-            ' Only the digits 0 to 9 pass; every other character is swallowed.
-            Case "0"c To "9"c
+            ' Only the digits 0 to 9 and Backspace pass; every other character is swallowed.
+            Case "0"c To "9"c, ControlChars.Back
             Case Else
                 e.Handled = True
         End Select
