@@ -119,7 +119,7 @@ Partial Public Class F_A_TSM_KLR_SOLLSTUNDEN
 		Else
 			' Every row is checked before any row is written, so one daily time above 24 stops the
 			' whole save with nothing stored and focuses that row.
-			For i = 0 To gvSolstunden.RowCount - 1
+			For i = 0 To gvSolstunden.DataRowCount - 1
 				If gvSolstunden.GetRowCellValue(i, "TAGESARBEITZEIT") > 24 Then
 					C_MssgBox.Meldung("FE-GL-35{" & ucnTagesArbeitzeit.ValueCaption & "}", ucMssgBoxTyp.Warnung, "", "")
 					gvSolstunden.FocusedRowHandle = i
@@ -127,7 +127,7 @@ Partial Public Class F_A_TSM_KLR_SOLLSTUNDEN
 				End If
 			Next
 			EnableButtons(True)
-			For i = 0 To gvSolstunden.RowCount - 1
+			For i = 0 To gvSolstunden.DataRowCount - 1
 				' Only rows flagged ANDERUNG are written, and both the daily time and the
 				' recalculated target hours are stored.
 				If gvSolstunden.GetRowCellValue(i, "ANDERUNG") Then
