@@ -21,13 +21,7 @@ Partial Public Class F_A_TSP_JALVEVIA_HA_HS_ME
             End If
         Next
 
-        Dim dtEintr As DataTable = DorlaVex.C_Data.Table("SELECT ISNULL(TRANSPORTMITTEL,'') TRANSPORTMITTEL, ISNULL(ID_T_TRANSPORTMITTEL,'') ID_T_TRANSPORTMITTEL FROM TSP_IMP_JALVEVIA_TRANSPORTMITTEL ")
-
-        ' Uniqueness is checked only against stored names, so when the table is empty the grid
-        ' passes here.
-        If dtEintr.Rows.Count = 0 Then Return validrow
-
-
+        ' Uniqueness is checked among the grid rows, which the save writes as the whole table.
         Dim selstr As List(Of String) = New List(Of String)
 
         For i As Integer = 0 To gvTransportmittel.RowCount - 1
@@ -44,9 +38,9 @@ Partial Public Class F_A_TSP_JALVEVIA_HA_HS_ME
         ' UNION ALL keeps duplicate rows, which the match count below depends on.
         Dim dtGrid As DataTable = DorlaVex.C_Data.Table(String.Join(" UNION ALL ", selstr.ToList()))
 
-        For i As Integer = 0 To dtEintr.Rows.Count - 1
-            Dim transportmittel As String = dtEintr.Rows(i)("TRANSPORTMITTEL").ToString
-            Dim listtransportmittel As String = dtEintr.Rows(i)("ID_T_TRANSPORTMITTEL").ToString
+        For i As Integer = 0 To dtGrid.Rows.Count - 1
+            Dim transportmittel As String = dtGrid.Rows(i)("TRANSPORTMITTEL").ToString
+            Dim listtransportmittel As String = dtGrid.Rows(i)("ID_T_TRANSPORTMITTEL").ToString
             'check if a row matches specified parameters
             Dim query = From dr In dtGrid Where dr.Field(Of String)("TRANSPORTMITTEL").ToLower = transportmittel.ToLower
             If query.ToList.Count() > 1 Then
