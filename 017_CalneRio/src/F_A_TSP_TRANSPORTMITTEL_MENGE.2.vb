@@ -59,11 +59,11 @@ Partial Public Class F_A_TSP_TRANSPORTMITTEL_MENGE
                             " WHERE ISNULL(T_HOLZSORTE.UNZULASSIG, 0) = 0 " &
                             " ORDER BY T_HOLZSORTE.LDNR ")
 
-        ' Unlike the other lookups, this filter has no ISNULL, so transport means whose UNZULASSIG
-        ' is NULL are left out, because NULL = 0 is not true in SQL.
+        ' Like the other lookups, this filter uses ISNULL, so transport means whose UNZULASSIG
+        ' is NULL count as permitted.
         dtTransportmittel = C_Data.Table("SELECT T_TRANSPORTMITTEL.ID,T_TRANSPORTMITTEL.KURZ,T_TRANSPORTMITTEL.LANG " &
                                "FROM T_TRANSPORTMITTEL " &
-                               "WHERE T_TRANSPORTMITTEL.UNZULASSIG=0 " &
+                               "WHERE ISNULL(T_TRANSPORTMITTEL.UNZULASSIG, 0) = 0 " &
                                "ORDER BY T_TRANSPORTMITTEL.LDNR")
 
         dtMe = C_Data.Table(" Select T_ME.ID, T_ME.KURZ,T_ME.LANG " &
