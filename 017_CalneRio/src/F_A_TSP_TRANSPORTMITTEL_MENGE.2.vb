@@ -24,7 +24,7 @@ Partial Public Class F_A_TSP_TRANSPORTMITTEL_MENGE
         colString = C_Loc.LoadColString(0, _
                                         "11," +
                                         "2545,2769,2770,2771,2772,2698,511,487," +
-                                        "2211,2209,489,490,493,494,513,2213", "")
+                                        "2211,2209,489,490,493,494,513,2213,36,39,80", "")
         ' This must be created before EnableButtons runs, because EnableButtons calls
         ' gvMem.SetValue.
         gvMem = New C_GridView_Menu(gvTSP)

@@ -85,7 +85,7 @@ Partial Public Class F_A_TSP_TRANSPORTMITTEL_MENGE : Inherits DevExpress.XtraBar
     Private Function SetRepositoryLookupEdit(dtSource As DataTable, strFieldName As String, Optional bolNullable As Boolean = False) As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
         ' An empty row at index 0 lets the user pick "no value". The table itself is changed, so
         ' GetLangName sees this row too.
-        If bolNullable Then
+        If bolNullable AndAlso (dtSource.Rows.Count = 0 OrElse Not IsDBNull(dtSource.Rows(0)("ID"))) Then
             Dim dr As DataRow = dtSource.NewRow()
             dtSource.Rows.InsertAt(dr, 0)
         End If
@@ -195,12 +195,15 @@ Partial Public Class F_A_TSP_TRANSPORTMITTEL_MENGE : Inherits DevExpress.XtraBar
         Dim dataRow As DataRow = Me.gvTSP.GetDataRow(rowIndex)
         If Not dataRow Is Nothing Then
             If gvTSP.GetRowCellValue(rowIndex, "ID_T_TRANSPORTMITTEL") Is Nothing OrElse gvTSP.GetRowCellValue(rowIndex, "ID_T_TRANSPORTMITTEL").ToString = "" Then
+                gvTSP.FocusedRowHandle = rowIndex
                 gvTSP.SetColumnError(gvTSP.Columns("ID_T_TRANSPORTMITTEL"), $"Feld [{colString("2209")}] muss ausgefüllt sein$")
                 ValidDataRow = False
             ElseIf gvTSP.GetRowCellValue(rowIndex, "ID_T_ME") Is Nothing OrElse gvTSP.GetRowCellValue(rowIndex, "ID_T_ME").ToString = "" Then
+                gvTSP.FocusedRowHandle = rowIndex
                 gvTSP.SetColumnError(gvTSP.Columns("ID_T_ME"), $"Feld [{colString("513")}] muss ausgefüllt sein$")
                 ValidDataRow = False
             ElseIf gvTSP.GetRowCellValue(rowIndex, "MENGE") Is Nothing OrElse gvTSP.GetRowCellValue(rowIndex, "MENGE").ToString = "" Then
+                gvTSP.FocusedRowHandle = rowIndex
                 gvTSP.SetColumnError(gvTSP.Columns("MENGE"), $"Feld [{colString("2213")}] muss ausgefüllt sein$")
                 ValidDataRow = False
             End If
@@ -308,11 +311,11 @@ Partial Public Class F_A_TSP_TRANSPORTMITTEL_MENGE : Inherits DevExpress.XtraBar
             Dim columnMenu As DevExpress.XtraGrid.Menu.GridViewColumnMenu = e.Menu
             For i As Integer = 0 To columnMenu.Items.Count - 1
                 Select Case columnMenu.Items(i).Caption
-                    Case 36 ' "Terugzetten"
+                    Case colString("36") ' "Terugzetten"
                         columnMenu.Items(i).Visible = False
-                    Case 39 ' Herover groeperen
+                    Case colString("39") ' Herover groeperen
                         columnMenu.Items(i).Visible = False
-                    Case 80 ' gruppiren
+                    Case colString("80") ' gruppiren
                         columnMenu.Items(i).Visible = False
                 End Select
             Next
