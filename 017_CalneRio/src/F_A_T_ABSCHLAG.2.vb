@@ -65,7 +65,7 @@ Partial Public Class F_A_T_ABSCHLAG
         ' The selection button is enabled only while editing an existing record (not one marked
         ' "NEW") whose deduction type has IST_SELEKTION set.
         If gvAbschlag.FocusedRowHandle >= 0 And bbiNeu.Tag <> "NEW" Then
-            If pValue Or gvAbschlag.GetDataRow(gvAbschlag.FocusedRowHandle)("IST_SELEKTION") = False Then
+            If pValue OrElse IsDBNull(gvAbschlag.GetDataRow(gvAbschlag.FocusedRowHandle)("IST_SELEKTION")) OrElse gvAbschlag.GetDataRow(gvAbschlag.FocusedRowHandle)("IST_SELEKTION") = False Then
                 sbSelektion.Enabled = False
             Else
                 sbSelektion.Enabled = True
