@@ -234,8 +234,12 @@ Partial Public Class F_A_T_ABSCHLAG
     End Sub
 
     Private Sub uchAbschlagstatistik_ValueChanged() Handles uchAbschlagstatistik.ValueChanged
-        If Table("SELECT T_ABSCHLAG_TYP.IST_SELEKTION FROM T_ABSCHLAG_TYP WHERE T_ABSCHLAG_TYP.ID =  " &
-                 uchAbschlagstatistik.ValueID).Rows(0)(0) Then
+        Dim dtTyp As DataTable = Nothing
+        If uchAbschlagstatistik.ValueID <> "" Then
+            dtTyp = Table("SELECT T_ABSCHLAG_TYP.IST_SELEKTION FROM T_ABSCHLAG_TYP WHERE T_ABSCHLAG_TYP.ID =  " &
+                 uchAbschlagstatistik.ValueID)
+        End If
+        If dtTyp IsNot Nothing AndAlso dtTyp.Rows.Count > 0 AndAlso dtTyp.Rows(0)(0) Then
             sbSelektion.Enabled = True
         Else
             sbSelektion.Enabled = False
