@@ -299,7 +299,7 @@ Partial Public Class F_A_T_ABSCHLAG_TYP : Inherits DevExpress.XtraBars.Ribbon.Ri
             Exit Sub
         End If
 
-        ' bbiNeu.Tag is the mode flag: "NEW" is set by bbiNeu and cleared by bbiBearbeiten.
+        ' bbiNeu.Tag is the mode flag: "NEW" is set by bbiNeu and cleared by bbiBearbeiten, save and cancel.
         If bbiNeu.Tag = "NEW" Then
 
             ' A new type is first inserted with only ID, LANG, UNZULASSIG and IST_MWST. The full
@@ -380,6 +380,8 @@ Partial Public Class F_A_T_ABSCHLAG_TYP : Inherits DevExpress.XtraBars.Ribbon.Ri
             ExecuteSQL(strSql)
         End If
 
+        ucnID.ValueLock = True
+        bbiNeu.Tag = ""
         EnableButtons(True)
         RefreshGrid(intID)
 
@@ -413,6 +415,7 @@ Partial Public Class F_A_T_ABSCHLAG_TYP : Inherits DevExpress.XtraBars.Ribbon.Ri
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         Call gvAbschlagTyp_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
