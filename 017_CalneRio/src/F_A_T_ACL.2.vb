@@ -72,7 +72,7 @@ Partial Public Class F_A_T_ACL
         gvMem.SetValue(pValue)
 
         ' Focus returns to the grid only when leaving edit mode.
-        If pValue Then gcAccessLevel.Focus()
+        If pValue Then gcACL.Focus()
 
 
     End Sub
@@ -422,6 +422,9 @@ Partial Public Class F_A_T_ACL
 
         Gv_FocusedRow_Changed(gv1)
 
+        RemoveHandler gv1.FocusedRowChanged, AddressOf childView_FocusedRowChanged
+        RemoveHandler gv1.BeforeLeaveRow, AddressOf childView_BeforeLeaveRow
+        RemoveHandler gv1.RowCountChanged, AddressOf childView_RowCountChanged
         AddHandler gv1.FocusedRowChanged, AddressOf childView_FocusedRowChanged         'Eventbehandlung Level
         AddHandler gv1.BeforeLeaveRow, AddressOf childView_BeforeLeaveRow               'Eventbehandlung Level
         AddHandler gv1.RowCountChanged, AddressOf childView_RowCountChanged             'Eventbehandlung Level
