@@ -327,6 +327,7 @@ Partial Public Class F_A_T_ACL
         Dim cCount As Integer
 
 
+        If gvACLZentral.FocusedRowHandle < 0 Then Exit Sub
         cCount = CInt(gvACLZentral.GetDataRow(gvACLZentral.FocusedRowHandle)("ID").ToString)
         Dim fHndl As Integer = CType(gcACL.FocusedView, ColumnView).FocusedRowHandle
 
