@@ -172,6 +172,7 @@ Partial Public Class F_A_T_AUFTRAGSART
         End If
 
         Call EnableButtons(True)
+        bbiNeu.Tag = ""
         Call RefreshGrid(wID)
     End Sub
 
@@ -205,6 +206,7 @@ Partial Public Class F_A_T_AUFTRAGSART
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         Call gvMonat_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         Call EnableButtons(True)
