@@ -24,7 +24,7 @@ Partial Public Class F_A_T_ELDAT_SMART_EXP
         ' The key column name is built from the table name, e.g. "T_HOLZART_ELD" gives
         ' "ID_T_HOLZART_ELD".
         Me.strColumn_FK = "ID_" & strTableFK
-        Me.colString = LoadColString(0, " 11, 73, 262, 263, 264, 2903, 2904, 2905, 2906, 2907, 2908, 2909, 2910, 2911, 2912, 2913, 2914, 2915, 2916, 2917, 2920,", "")
+        Me.colString = LoadColString(0, " 11, 73, 262, 263, 264, 2903, 2904, 2905, 2906, 2907, 2908, 2909, 2910, 2911, 2912, 2913, 2914, 2915, 2916, 2917, 2920, 36, 39, 80,", "")
 
         Dim strText = ""
         ' A table not listed here leaves the dialog title empty.

@@ -72,7 +72,7 @@ Partial Public Class F_A_T_ELDAT_SMART_EXP
 
     Private Function SetRepositoryLookupEdit(dtSource As DataTable, strFieldName As String, bolNullable As Boolean) As RepositoryItemLookUpEdit
 
-        If bolNullable Then
+        If bolNullable AndAlso (dtSource.Rows.Count = 0 OrElse Not dtSource.Rows(0).ItemArray.All(Function(v) v Is DBNull.Value)) Then
             ' Puts an empty row first so the lookup offers a blank choice. This changes dtSource
             ' itself.
             Dim row As DataRow = dtSource.NewRow()
@@ -241,11 +241,11 @@ Partial Public Class F_A_T_ELDAT_SMART_EXP
             For i = 0 To intColCount
                 strCaption = FilterMenu.Items(i).Caption
                 Select Case strCaption
-                    Case "36"
+                    Case colString("36")
                         FilterMenu.Items(i).Visible = False
-                    Case "39"
+                    Case colString("39")
                         FilterMenu.Items(i).Visible = False
-                    Case "80"
+                    Case colString("80")
                         FilterMenu.Items(i).Visible = False
                 End Select
             Next
