@@ -213,6 +213,7 @@ Partial Public Class F_A_T_ERFASSUNGSART
             ' every other row. This runs after the save so the saved row keeps its flag; saving ID
             ' 5 as default sets it to 0 on IDs 1–4 and 6 onward.
             If Me.uccStandart.ValueChecked Then ExecuteSQL("UPDATE T_ERFASSUNGSART SET STANDART = 0 WHERE ID <> " & StrId)
+            bbiNeu.Tag = ""
 
             EnableButtons(True)
             RefreshGrid(StrId)
@@ -245,6 +246,7 @@ Partial Public Class F_A_T_ERFASSUNGSART
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Cancelling reloads the editors from the focused row and discards unsaved input. For a
         ' new entry that row is the one focused before it.
+        bbiNeu.Tag = ""
         gvErfassungsart_FocusedRowChanged(Nothing, Nothing)
         Me.ucnID.ValueLock = True
         EnableButtons(True)
