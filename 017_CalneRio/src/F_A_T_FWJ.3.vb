@@ -212,6 +212,7 @@ Partial Public Class F_A_T_FWJ
                 "WHERE ID <> " & pSelID)
         End If
 
+        bbiNeu.Tag = ""
         EnableButtons(True)
         RefreshGrid(pSelID)
 
@@ -246,6 +247,7 @@ Partial Public Class F_A_T_FWJ
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
 
         ' Restores the fields from the focused row and leaves edit mode.
+        bbiNeu.Tag = ""
         gvFWJ_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
