@@ -138,7 +138,9 @@ Partial Public Class F_A_T_GEMARKUNG
         End If
         Dim handle As Integer
         handle = gvGemarkung.LocateByDisplayText(handle, gvGemarkung.Columns("ID"), IdTGemarkung)
-        gvGemarkung.TopRowIndex = handle
+        If handle <> GridControl.InvalidRowHandle AndAlso gvGemarkung.GetVisibleIndex(handle) >= 0 Then
+            gvGemarkung.TopRowIndex = gvGemarkung.GetVisibleIndex(handle)
+        End If
     End Sub
 
     Private Sub bbiQGIS_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiQGIS.ItemClick
@@ -428,7 +430,7 @@ Partial Public Class F_A_T_GEMARKUNG
                     Dim s_id As String = "25832"
                     Dim geo As New C_GeoData(s_id)
                     Dim newGeoOrig As Integer = CInt(C_Data.Table("INSERT INTO GEO_POSITION_ORIG " &
-                                              " ( GEO ,DATUM,DATUM_ANDERUNG,ID_USERS,ID_USERS_ANDERUNG,ID_ACL,DOKUMENT) VALUES ( " & geo.GetSQL_Geometry_Polygon(Geos(0).Coordinates, CInt(s_id)) & ", GETDATE() , GETDATE() ," & ID_User & "," & ID_User & "," & ID_ACL & ",'" & Replace(FileName, "'", "''") & "')  SELECT IDENT_CURRENT('GEO_POSITION_ORIG') ").Rows(0).Item(0))
+                                              " ( GEO ,DATUM,DATUM_ANDERUNG,ID_USERS,ID_USERS_ANDERUNG,ID_ACL,DOKUMENT) VALUES ( " & geo.GetSQL_Geometry_Polygon(Geos(0).Coordinates, CInt(s_id)) & ", GETDATE() , GETDATE() ," & ID_User & "," & ID_User & "," & ID_ACL & ",'" & Replace(FileName, "'", "''") & "')  SELECT SCOPE_IDENTITY() ").Rows(0).Item(0))
 
                     ' The working geometry is built by a C_GeoData for the STANDART_SRID option
                     ' from the same 25832 coordinates. The GEO_POSITION_ORIG row keeps them as
@@ -439,9 +441,9 @@ Partial Public Class F_A_T_GEMARKUNG
                     Dim newGemaGeo = C_Data.Table(" INSERT INTO T_GEMARKUNG_GEO  " &
                               " (ID_T_GEMARKUNG,TYP ) " &
                               " VALUES ( " & CStr(Id) & " ,'POLYGON' )  " &
-                              "  SELECT IDENT_CURRENT('T_GEMARKUNG_GEO')  ").Rows(0).Item(0).ToString
+                              "  SELECT SCOPE_IDENTITY()  ").Rows(0).Item(0).ToString
 
-                    C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG , ID_GEO_POSITION_ORIG ,GEO)  VALUES(" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & newGeoOrig & " , " & stGeo & ") UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & newGemaGeo)
+                    C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG , ID_GEO_POSITION_ORIG ,GEO)  VALUES(" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & newGeoOrig & " , " & stGeo & ") UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & newGemaGeo)
                     If newGemaGeo <> 0 Then
                         C_WebService.GeoFlaeche_Vermessung(stId, "STORED", CStr(Id), "", newGemaGeo)
 

@@ -197,6 +197,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int GroupCount { get { return GroupedColumns.Count; } set { } }
         public List<GridColumn> SortedColumns { get { return Columns.Where(c => c.SortOrder != DevExpress.Data.ColumnSortOrder.None).ToList(); } }
         public int GetVisibleRowHandle(int visibleIndex) { return IsValidRowHandle(visibleIndex) ? visibleIndex : DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
+        public int GetVisibleIndex(int rowHandle) { return IsValidRowHandle(rowHandle) ? rowHandle : -1; }
         public int GetParentRowHandle(int rowHandle) { return DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
         public int GetChildRowCount(int rowHandle) { return 0; }
         public int GetChildRowHandle(int rowHandle, int childIndex) { return DevExpress.XtraGrid.GridControl.InvalidRowHandle; }
