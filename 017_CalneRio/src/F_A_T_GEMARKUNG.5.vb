@@ -97,7 +97,7 @@ Partial Public Class F_A_T_GEMARKUNG
                                                              & " ( GEO ,DATUM,DATUM_ANDERUNG,ID_USERS,ID_USERS_ANDERUNG,ID_ACL,DOKUMENT) VALUES " _
                                                              & " ( " & CoordinateGeo _
                                                              & ", GETDATE() , GETDATE() ," & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & C_SharedData.ID_ACL & ",'" & Replace(strFileName, "'", "''") & "') " _
-                                                             & " SELECT IDENT_CURRENT('GEO_POSITION_ORIG') ").Rows(0)(0))
+                                                             & " SELECT SCOPE_IDENTITY() ").Rows(0)(0))
 
     Dim FromPOLYGON As String
     Dim geoUTM As New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
@@ -109,7 +109,7 @@ Partial Public Class F_A_T_GEMARKUNG
 
     DorlaVex.c_data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG , ID_GEO_POSITION_ORIG ,GEO)  " _
                          & "VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & intID_POS_ORIG & " , " & FromPOLYGON & ")" _
-                         & " UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & intID_KOPF_GEO & "")
+                         & " UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & intID_KOPF_GEO & "")
 
   End Sub
 
@@ -139,11 +139,11 @@ Partial Public Class F_A_T_GEMARKUNG
     Dim XX As Integer = CInt(DorlaVex.c_data.Table("INSERT INTO GEO_POSITION" _
                                              & " (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO)  VALUES" _
                                              & "(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strSQLGeo & ")" _
-                                             & "  SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0))
+                                             & "  SELECT SCOPE_IDENTITY() ").Rows(0)(0))
 
     intID_KO = CInt(DorlaVex.c_data.Table(" INSERT INTO T_GEMARKUNG_GEO  " _
                             & " (ID_T_GEMARKUNG, TYP, INFO)  VALUES ( " & IdKopf & " , '" & GeoTyp & "', " & If(strAdresse = "", "NULL", "'" & Replace(Strings.Left(strAdresse, 200), "'", "''") & "'") & " )" _
-                            & " SELECT IDENT_CURRENT('T_GEMARKUNG_GEO')  ").Rows(0)(0).ToString)
+                            & " SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString)
 
     DorlaVex.c_data.ExecuteSQL("UPDATE T_GEMARKUNG_GEO SET ID_GEO_POSITION = " & XX & " WHERE ID = " & intID_KO & "")
 
@@ -311,7 +311,7 @@ Partial Public Class F_A_T_GEMARKUNG
                       & " FROM T_GEMARKUNG_GEO " _
                       & " LEFT JOIN GEO_POSITION GP ON GP.ID = T_GEMARKUNG_GEO.ID_GEO_POSITION " _
                       & " WHERE T_GEMARKUNG_GEO.ID_T_GEMARKUNG = 0" & strIDs _
-                      & " AND T_GEMARKUNG_GEO.ID NOT IN (0" & strOld & ") " _
+                      & " AND T_GEMARKUNG_GEO.ID_GEO_POSITION NOT IN (0" & strOld & ") " _
                       & " AND GP.GEO.STGeometryType() ='Polygon' ")
 
       Dim geoUTM As New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
