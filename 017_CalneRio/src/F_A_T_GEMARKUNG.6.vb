@@ -55,14 +55,15 @@ Partial Public Class F_A_T_GEMARKUNG
             SaveFileDialog.Filter = "PNG (*.png)|*.png"
             SaveFileDialog.FileName = "Kartenausdruck"
 
-            Dim mBit As Image = MapControl.ToImage()
-            ' If the map yields no image, nothing is asked or saved.
-            If (mBit IsNot Nothing) Then
-                If (SaveFileDialog.ShowDialog() = DialogResult.OK) Then
-                    mBit.Save(SaveFileDialog.FileName)
-                    C_MssgBox.Meldung("IN-GM-04{" & SaveFileDialog.FileName & "}", ucMssgBoxTyp.Information, "", "")
+            Using mBit As Image = MapControl.ToImage()
+                ' If the map yields no image, nothing is asked or saved.
+                If (mBit IsNot Nothing) Then
+                    If (SaveFileDialog.ShowDialog() = DialogResult.OK) Then
+                        mBit.Save(SaveFileDialog.FileName)
+                        C_MssgBox.Meldung("IN-GM-04{" & SaveFileDialog.FileName & "}", ucMssgBoxTyp.Information, "", "")
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GM-01{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Critical, "", "")
         End Try
