@@ -30,7 +30,15 @@ Partial Public Class F_A_T_GEMARKUNG
         ' An oldID_Model of -1 means no layout has been chosen yet, so the requested ID is dropped
         ' and the row flagged STANDART is searched for below.
         If oldID_Model = -1 Then ID_Model = 0
+        Dim oldItems(bsiModel_Spalten.ItemLinks.Count - 1) As BarItem
+        For iOld As Integer = 0 To oldItems.Length - 1
+            oldItems(iOld) = bsiModel_Spalten.ItemLinks.Item(iOld).Item
+        Next
         bsiModel_Spalten.ItemLinks.Clear()
+        For Each oldItem As BarItem In oldItems
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
 
         '**** Default Model Spalten *****
         Dim bi As New BarButtonItem(rcTabelle.Manager, ColString.Item("214"))
