@@ -134,7 +134,7 @@ Partial Public Class F_A_T_GESCHAEFTSFALL
             ' blocks the save.
             If UniqueKurz() Then
                 C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.Ok, "", "")
-                ucnNummer.Focus()
+                uctKurz.Focus()
                 Exit Sub
             End If
             If UniqueID() Then
