@@ -224,6 +224,7 @@ Partial Public Class F_A_T_GMAP
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OKabbruch, "", "")
                     C_Data.Rollback()
+                    Result = False
                 End Try
             Next
         End If
