@@ -177,6 +177,7 @@ Partial Public Class F_A_T_HABART
                 C_Data.ExecuteSQL("UPDATE T_HABART SET STANDART = 0 WHERE ID <> " & ID)
             End If
             EnableButtons(True)
+            bbiNeu.Tag = ""
             RefreshGrid(ID)
         End If
     End Sub
@@ -222,6 +223,7 @@ Partial Public Class F_A_T_HABART
     ''' Abbrechen
     ''' </summary>
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvHabart_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
