@@ -246,6 +246,7 @@ Partial Public Class F_A_T_HOLZART
             C_Data.ExecuteSQL("UPDATE T_HOLZART SET STANDART = 0 WHERE ID <> " & FocusedID)
         End If
         EnableButtons(True)
+        bbiNeu.Tag = ""
         RefreshGrid(FocusedID)
     End Sub
 
@@ -285,6 +286,7 @@ Partial Public Class F_A_T_HOLZART
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
 
         ' Rebinding from the focused grid row discards all unsaved input.
+        bbiNeu.Tag = ""
         gvHolzart_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
