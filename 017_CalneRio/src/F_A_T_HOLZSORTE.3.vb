@@ -255,6 +255,7 @@ Partial Public Class F_A_T_HOLZSORTE
         uccCalcMengeTRANSP.ValueChecked = False
         uccUnzulassig.ValueChecked = False
         uccStandart.ValueChecked = False
+        uccNHholz.ValueChecked = False
 
         ucnID.ValueLock = False
         uctNummer.Focus()
@@ -339,6 +340,7 @@ Partial Public Class F_A_T_HOLZSORTE
                 ExecuteSQL("UPDATE T_HOLZSORTE SET STANDART = 0 WHERE ID <> " & intIDFocus)
             End If
 
+            bbiNeu.Tag = ""
             EnableButtons(True)
             RefreshGrid(intIDFocus)
         End If
@@ -382,6 +384,7 @@ Partial Public Class F_A_T_HOLZSORTE
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Cancel reloads the editors from the focused row, which discards any edits. After an
         ' aborted insert, this is the row that was focused before.
+        bbiNeu.Tag = ""
         gvHolzsorte_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
