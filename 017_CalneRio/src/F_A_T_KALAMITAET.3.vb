@@ -224,6 +224,7 @@ Partial Public Class F_A_T_KALAMITAET
 
             End If
 
+            Me.bbiNeu.Tag = ""
             Call EnableButtons(True)
             Call RefreshGrid(lID)
 
@@ -269,6 +270,7 @@ Partial Public Class F_A_T_KALAMITAET
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
 
         ' Reloads the fields from the focused row, dropping unsaved input.
+        Me.bbiNeu.Tag = ""
         Call gvKalamitaet_FocusedRowChanged(Nothing, Nothing)
 
         Me.ucnID.ValueLock = True
