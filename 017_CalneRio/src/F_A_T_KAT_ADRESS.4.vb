@@ -274,7 +274,7 @@ Partial Public Class F_A_T_KAT_ADRESS
 
             uchHabArt.ValueLock = False
 
-            uctBezeichnungAngebot.ValueLock = False
+            uctBezeichnungVertrag.ValueLock = False
 
             uchRepTemplate.ValueLock = False
             uchRepLieferTemplate.ValueLock = False
@@ -296,8 +296,8 @@ Partial Public Class F_A_T_KAT_ADRESS
             uchHabArt.Value = ""
             uchHabArt.ValueLong = ""
 
-            uctBezeichnungAngebot.ValueLock = True
-            uctBezeichnungAngebot.Value = ""
+            uctBezeichnungVertrag.ValueLock = True
+            uctBezeichnungVertrag.Value = ""
 
             uchRepTemplate.ValueLock = True
             uchRepTemplate.ValueID = ""
