@@ -56,6 +56,19 @@ Public Class DorlaVexTests
     End Sub
 
     <Fact>
+    Public Sub ConnStr_SaveWithApplicationName_KeepsTheSqlLogin()
+        Dim ini As String = Path.Combine(_dir, "ObneZo.ini")
+        File.WriteAllText(ini, "<?xml version=""1.0""?><configuration><connectionStrings></connectionStrings></configuration>")
+        C_ConnStr.IniFilePath = ini
+        C_ConnStr.ConnectionIndex = 0
+
+        ' The GIS and report programs save the connection string they are started with, which names the application.
+        C_ConnStr.ConnStr_Save("Data Source=srv;Initial Catalog=Forst;Integrated Security=False;User ID=hans;Password=x;Application Name=ObneZoMap1")
+
+        Assert.Equal("Data Source=srv;Initial Catalog=Forst;Integrated Security=False;User ID=hans;Password=x;MultipleActiveResultSets=true;Encrypt=false", C_ConnStr.ConnStr_Load(False))
+    End Sub
+
+    <Fact>
     Public Sub ConnectionDialog_Ok_ChecksAndSavesTheConnection()
         Dim ini As String = Path.Combine(_dir, "ObneZo.ini")
         File.WriteAllText(ini, "<?xml version=""1.0""?><configuration><connectionStrings></connectionStrings></configuration>")
