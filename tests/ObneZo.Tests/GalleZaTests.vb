@@ -67,4 +67,14 @@ Public Class GalleZaTests
         Assert.Equal(-11.5125, CDbl(C_GeoComm.Parse("11°30'45"" W")), 6)
         Assert.Throws(Of FormatException)(Function() C_GeoComm.Parse("Nord"))
     End Sub
+
+    <Fact>
+    Public Sub MultiPolygonIsWrittenAsSeparatePolygons()
+        Dim geo As GeoObject = New C_GeoData(4326).ConvertToWGS84("MULTIPOLYGON (((11 48, 11.1 48, 11.1 48.1, 11 48)), ((12 48, 12.1 48, 12.1 48.1, 12 48)))", 4326)
+
+        Dim wkt As String = geo.SQL_Geometry.Split("'"c)(1)
+        Dim g As Geometry = New NetTopologySuite.IO.WKTReader().Read(wkt)
+        Assert.Equal(2, g.NumGeometries)
+        Assert.Equal(0, CType(g.GetGeometryN(0), Polygon).NumInteriorRings)
+    End Sub
 End Class
