@@ -77,4 +77,13 @@ Public Class GalleZaTests
         Assert.Equal(2, g.NumGeometries)
         Assert.Equal(0, CType(g.GetGeometryN(0), Polygon).NumInteriorRings)
     End Sub
+
+    <Fact>
+    Public Sub PackedSouthernLatitudeAndThreeDigitLongitudeAreRead()
+        ' DDMMSS and DDDMMSS: 33°45'12" S, 151°12'30" E.
+        Dim c As New C_CoordWGS84("-334512", "1511230")
+        Assert.True(c.IsValid)
+        Assert.Equal(-33.7533333, CDbl(c.Latitude), 6)
+        Assert.Equal(151.2083333, CDbl(c.Longitude), 6)
+    End Sub
 End Class
