@@ -3,8 +3,8 @@ Imports DevExpress.XtraGrid.Localization
 Imports DevExpress.XtraGrid.Views.Grid
 
 ''' <summary>
-''' Locks or unlocks sorting, filtering and column moving of a grid view, and adjusts its column
-''' header menu to match.
+''' Locks or unlocks sorting, filtering, grouping and column moving of a grid view, and adjusts
+''' its column header menu to match.
 ''' </summary>
 Public Class C_GridView_Menu
     Private ReadOnly gv As GridView
@@ -41,6 +41,7 @@ Public Class C_GridView_Menu
         gv.OptionsCustomization.AllowSort = IIf(Value, bolAllowSort, False)
         gv.OptionsCustomization.AllowFilter = IIf(Value, bolAllowFilter, False)
         gv.OptionsCustomization.AllowColumnMoving = IIf(Value, bolAllowColumnMoving, False)
+        gv.OptionsView.ShowGroupPanel = IIf(Value, bolShowGroupPanel, False)
         For c As Integer = 0 To gv.Columns.Count - 1
             gv.Columns(c).OptionsFilter.AllowAutoFilter = IIf(Value, bolAllowFilter, False)
         Next
