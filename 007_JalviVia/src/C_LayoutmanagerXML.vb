@@ -303,8 +303,8 @@ Public Class C_LayoutmanagerXML
                             gv.Columns.Item(i).OptionsColumn.AllowMove = True
                             gv.Columns.Item(i).Caption = columnlistAk_old.Item(ii)(1)
                             If Not columnlistAk_old.Item(ii)(3) = "" Then
-                                gv.Columns.Item(ii).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-                                gv.Columns.Item(ii).DisplayFormat.FormatString = columnlistAk_old.Item(ii)(3)
+                                gv.Columns.Item(i).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+                                gv.Columns.Item(i).DisplayFormat.FormatString = columnlistAk_old.Item(ii)(3)
                             End If
 
                         End If
@@ -846,21 +846,21 @@ Public Class C_LayoutmanagerXML
         Dim activeFilterString As String = gv.ActiveFilterString
 
         ' Runs once per active filter condition and consumes the filter string from the left. This
-        ' relies on conditions being joined by "And" and every value being quoted. A column name
-        ' not found in gv.Columns, or a missing bracket or quote, throws here.
+        ' relies on conditions being joined by " And ". A column name not found in gv.Columns, or
+        ' a missing bracket or quote, throws here.
         For i As Integer = 0 To activeFilterConditionCount - 1
-            If activeFilterString.Contains("And") Then
+            If activeFilterString.Contains(" And ") Then
                 ' Worked example: for "[Name] = 'abc' And [Qty] = '5'" the first condition is
-                ' "[Name] = 'abc' And". The value starts three characters after "=" ("abc' And"),
+                ' "[Name] = 'abc' And". The value starts two characters after "=" ("'abc' And"),
                 ' quotes are stripped ("abc And") and the trailing " And" (4 characters) is cut,
                 ' giving "abc". The string then continues with " [Qty] = '5'".
-                Dim firstCondition As String = activeFilterString.Substring(0, activeFilterString.IndexOf("And") + 3)
+                Dim firstCondition As String = activeFilterString.Substring(0, activeFilterString.IndexOf(" And ") + 4)
                 Dim columnName As String = firstCondition.Substring(firstCondition.IndexOf("["c) + 1, firstCondition.IndexOf("]"c, firstCondition.IndexOf("["c)) - firstCondition.IndexOf("["c) - 1)
                 Dim value As String
                 Dim rawValue As String
 
                 If firstCondition.Contains("="c) Then
-                    rawValue = firstCondition.Substring(firstCondition.IndexOf("="c) + 3)
+                    rawValue = firstCondition.Substring(firstCondition.IndexOf("="c) + 2)
                     Dim takeAway As String = rawValue.Replace("'", "")
                     If takeAway.Contains("And") Then
                         value = takeAway.Substring(0, takeAway.Length - 4)
