@@ -19,8 +19,7 @@ Public Class C_Controls
     End Function
     ''' <summary>
     ''' Applies lock and required flags from EINST_FELD_EING_PLICHT to controls found by name.
-    ''' Returns {name, locked, required} entries only for the
-    ''' ucDate/ucHelp/ucNumber/ucText/ucRTF/ucCheckbox branches.
+    ''' Returns a {name, locked, required} entry for each control it sets.
     ''' </summary>
     Public Shared Function RefreshEingabePlicht(ByVal pControlsCol As Control.ControlCollection, ByVal pType As String, ByVal pModule As String) As ArrayList
 
@@ -55,14 +54,14 @@ Public Class C_Controls
                 ' only the first gets the settings.
                 Dim controls() As Control = pControlsCol.Find(row.Item("FELD").ToString, True)
                 If controls.Length <> 0 Then
-                    ' IWfpControls is checked first. Such controls are not added to the returned
-                    ' list, so IsLocked reports False for them.
+                    ' IWfpControls is checked first.
                     If TypeOf controls(0) Is IWfpControls Then
                         With CType(controls(0), IWfpControls)
                             ' EINGABE means input is allowed, so the lock is its negation.
                             .ValueLock = Not row.Item("EINGABE")
                             .ValueRequired = row.Item("PLICHT")
                         End With
+                        alEingabePlicht.Add(New Object() {controls(0).Name, CBool(Not row.Item("EINGABE")), CBool(row.Item("PLICHT"))})
                     ElseIf controls(0).GetType().Name = "ucDate" Then
                         CType(controls(0), ucDate).ValueLock = Not row.Item("EINGABE")
                         CType(controls(0), ucDate).ValueRequired = row.Item("PLICHT")

@@ -64,8 +64,8 @@ Public Class LanreToTests
 
             Dim fields As ArrayList = C_Controls.RefreshEingabePlicht(host.Controls, "ADR", "xtpAdresse")
 
-            ' Found in the nested panel too; the Midetor editor takes the rule but is not listed; a missing control is skipped.
-            Assert.Equal(2, fields.Count)
+            ' Found in the nested panel too; the Midetor editor takes the rule and is listed; a missing control is skipped.
+            Assert.Equal(3, fields.Count)
             Assert.True(txtName.ValueLock)
             Assert.True(txtName.ValueRequired)
             Assert.False(txtVorname.ValueLock)
@@ -74,7 +74,7 @@ Public Class LanreToTests
             Assert.True(mteOrt.ValueRequired)
             Assert.True(C_Controls.IsLocked(fields, "txtName"))
             Assert.False(C_Controls.IsLocked(fields, "txtVorname"))
-            Assert.False(C_Controls.IsLocked(fields, "mteOrt"))
+            Assert.True(C_Controls.IsLocked(fields, "mteOrt"))
             Assert.False(C_Controls.IsLocked(Nothing, "txtName"))
         End Using
     End Sub
