@@ -43,13 +43,11 @@ Public NotInheritable Class C_AppSettings
                                              ", EINST_EMAIL.OUTLOOK_ACCOUNT " &
                                              "FROM  (select '" & Replace(propertyName, "'", "''") & "' PROPERTY) M  " &
                                              "LEFT JOIN EINST_EMAIL ON EINST_EMAIL.PROPERTY_NAME = M.PROPERTY  " &
-                                             "WHERE ( EINST_EMAIL.ID_USERS IS NULL OR EINST_EMAIL.ID_USERS = 0" & UserID & " ) ")
+                                             "AND ( EINST_EMAIL.ID_USERS IS NULL OR EINST_EMAIL.ID_USERS = 0" & UserID & " ) ")
 
-        ' If no EINST_EMAIL row has this name, the LEFT JOIN still returns one row of NULLs that
-        ' passes the ID_USERS IS NULL test. The keys are then added with empty text and the ISNULL
-        ' defaults, with USE_OUTLOOK being 1. Zero rows occur only when every matching row belongs
-        ' to another user; then no keys are added and readers get defaults. Only the first row is
-        ' used.
+        ' If no EINST_EMAIL row of this name is shared (ID_USERS NULL) or the user's own, the LEFT
+        ' JOIN still returns one row of NULLs. The keys are then added with empty text and the
+        ' ISNULL defaults, with USE_OUTLOOK being 1. Only the first row is used.
         If dtbl.Rows.Count > 0 Then
 
             appSettings.Add(propertyName & "_HOST", dtbl.Rows(0)("HOST").ToString())
@@ -75,7 +73,8 @@ Public NotInheritable Class C_AppSettings
                     appSettings.Add(propertyName & "_USERNAME", principal.EmailAddress)
                     appSettings.Add(propertyName & "_PASSWORD", "")
 
-                    principal = Nothing
+                    principal.Context.Dispose()
+                    principal.Dispose()
 
                 Catch ex As Exception
                     If showErrMsg Then C_MssgBox.Meldung("IN-GL-34{" & ex.Message & "}", ucMssgBoxTyp.Info, "", "")
