@@ -70,7 +70,7 @@ Public Class C_Lock
                         'Meldung, dass sperre nicht möglich
                         If Application.ProductName = "WinforstPro NG PHA" Then
                             If pShowMsg Then
-                                C_MssgBox.Meldung("FE-GL-09{" & lSql & "}{" & lDataTable.Rows(0).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
+                                C_MssgBox.Meldung("FE-GL-09{" & lSql & "}{" & lDataTable.Rows(l).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
                             End If
                         End If
                         LockOn = False
@@ -271,7 +271,7 @@ Public Class C_Lock
                     Else
                         'Meldung, dass sperre nicht möglich
                         If pShowMsg Then
-                            C_MssgBox.Meldung("FE-GL-09{" & lDataTableSperrer.Rows(0).Item(0).ToString & "}{" & lDataTable.Rows(0).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
+                            C_MssgBox.Meldung("FE-GL-09{" & lDataTableSperrer.Rows(0).Item(0).ToString & "}{" & lDataTable.Rows(l).Item("KURZ") & "}", ucMssgBoxTyp.Fehler, "", "")
                         End If
                         LockOn = False
                     End If
