@@ -9,9 +9,9 @@ Public Class JsonSerializationBinder
   End Sub
 
   Public Function BindToType(pAssemblyName As String, pTypeName As String) As Type Implements Newtonsoft.Json.Serialization.ISerializationBinder.BindToType
-    ' Names saved under LanviVo are remapped to MelriTo; 12 is the length of "LanviVo.".
+    ' Names saved under LanviVo are remapped to MelriTo.
     If pTypeName.StartsWith("LanviVo.") Then
-      pTypeName = "MelriTo." + pTypeName.Substring(12)
+      pTypeName = "MelriTo." + pTypeName.Substring("LanviVo.".Length)
     End If
 
     ' Without an assembly name, GetType searches only the calling assembly and mscorlib, and
