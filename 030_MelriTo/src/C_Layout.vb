@@ -100,7 +100,7 @@ Public Class C_Layout
         '		
         If fields <> "" Then
             If isNew Then
-                sql = String.Format("INSERT INTO {0} ({1}) VALUES ({2}) SELECT IDENT_CURRENT('{0}')", pTableName, fields, values)
+                sql = String.Format("INSERT INTO {0} ({1}) VALUES ({2}) SELECT SCOPE_IDENTITY()", pTableName, fields, values)
                 pIdItemByRef = "0" & C_Data.Table(sql).Rows(0).Item(0).ToString
             Else
                 sql = "UPDATE " & pTableName & " SET " & fields & " WHERE " & pIdName & " IN (" & pIdItemByRef & ")"
@@ -124,6 +124,8 @@ Public Class C_Layout
         With graphic
             .DrawImage(bitmapOrig, 0, 0, bitmapNew.Width - 4, bitmapNew.Height - 4)
         End With
+        graphic.Dispose()
+        bitmapOrig.Dispose()
 
         Return bitmapNew
     End Function
@@ -175,6 +177,7 @@ Public Class C_Layout
                 If ctrlObj.Controls.count <> 0 Then
                     RequiredCheckRecursive(pRequiredCheckByRef, pErrCode, _
                                            ctrlObj.Controls(), pCheckInvisibleFields, pTabPageByRef)
+                    If Not pRequiredCheckByRef Then Exit Sub
                 End If
 
 
