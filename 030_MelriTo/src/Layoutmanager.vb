@@ -451,7 +451,7 @@ Public Class Layoutmanager
     End Sub
 
     Private Sub LoadControlStateInfoCtr1(ByRef pControlByRef As Control, ByRef pInfoByRef As ControlStateInfo, ByRef pGCbyRef As GridControl())
-        If TypeOf pControlByRef Is DataGridView Then
+        If TypeOf pControlByRef Is DataGridView AndAlso TypeOf pInfoByRef Is GridViewStateInfo Then
             Dim DGV As DataGridView = pControlByRef
             For c As Integer = 0 To DGV.Columns.Count - 1
                 If c < CType(pInfoByRef, GridViewStateInfo).ColumnWidths.Count Then
@@ -551,7 +551,7 @@ Public Class Layoutmanager
                 SaveFormStateInfoToDatabase(lFormInfo)
                 Select Case Windows.Forms.Application.ProductName
                     Case "WinforstPro NG", "ObneZoSN", "ObneZoBB", "ObneZoMV", "WinforstPro NG PHA",
-                             "WfpMaplex", "ObneZoHBF"
+                             "WfpGenResDB", "WfpMaplex", "ObneZoHBF"
                         If C_SharedData.ID_User <> 0 Then
                             For lCnt As Integer = 0 To .Controls.Count - 1
                                 If .Controls(lCnt).GetType.Name = "RibbonControl" Then
@@ -656,11 +656,11 @@ Public Class Layoutmanager
         lData = Nothing
 
 
-        lInsUpd = "INSERT INTO POSITION_DEFAULT (ID,NAME_OBJECT,VALUE_OBJECT) VALUES ( :p_id, :p_name, :p_value)"
+        lInsUpd = "INSERT INTO POSITION_DEFAULT (ID,NAME_OBJECT,VALUE_OBJECT) VALUES ( @p_id, @p_name, @p_value)"
         params = New SqlClient.SqlParameter() {
-            New SqlClient.SqlParameter("p_id", ID),
-            New SqlClient.SqlParameter("p_name", pFormInfo.UniqueName),
-            New SqlClient.SqlParameter("p_value", SqlDbType.NVarChar)
+            New SqlClient.SqlParameter("@p_id", ID),
+            New SqlClient.SqlParameter("@p_name", pFormInfo.UniqueName),
+            New SqlClient.SqlParameter("@p_value", SqlDbType.VarBinary) With {.Value = lbData}
 }
         ExecuteSQL(lInsUpd, params)
 
@@ -857,7 +857,7 @@ Public Class Layoutmanager
 
         Dim newPersons As FormStateInfo
 
-        Dim extraTypes As New List(Of Type) From {GetType(ControlStateInfo), GetType(GridViewStateInfo), GetType(SplitterContainerStateInfo), GetType(UcHelpStateInfo)}
+        Dim extraTypes As New List(Of Type) From {GetType(ControlStateInfo), GetType(GridViewStateInfo), GetType(SplitterContainerStateInfo), GetType(UcHelpStateInfo), GetType(TreeListStateInfo), GetType(XtraTabStateInfo)}
 
         Dim deserializer As New System.Xml.Serialization.XmlSerializer(GetType(FormStateInfo), extraTypes.ToArray())
 
@@ -875,14 +875,13 @@ Public Class Layoutmanager
 
     Private Sub ExportFormStateInfoToXML(ByVal pFileName As String,
                                          ByVal pInfo As FormStateInfo)
-        Dim extraTypes As New List(Of Type) From {GetType(ControlStateInfo), GetType(GridViewStateInfo), GetType(SplitterContainerStateInfo), GetType(UcHelpStateInfo)}
+        Dim extraTypes As New List(Of Type) From {GetType(ControlStateInfo), GetType(GridViewStateInfo), GetType(SplitterContainerStateInfo), GetType(UcHelpStateInfo), GetType(TreeListStateInfo), GetType(XtraTabStateInfo)}
 
         Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(FormStateInfo), extraTypes.ToArray())
 
-        Dim filePerson As New System.IO.FileStream(pFileName, IO.FileMode.Create)
-
-        serializer.Serialize(filePerson, pInfo)
-        filePerson.Close()
+        Using filePerson As New System.IO.FileStream(pFileName, IO.FileMode.Create)
+            serializer.Serialize(filePerson, pInfo)
+        End Using
 
     End Sub
 
