@@ -122,4 +122,19 @@ Public Class LanreToTests
         Assert.Equal("Administrator", C_AppSettings.GetAppSettings(Of String)("NAME"))
         Assert.Equal("", C_AppSettings.GetAppSettings(Of String)("KURZ"))
     End Sub
+
+    <Fact>
+    Public Sub PolterDocuments_MovedToTheFileSystem_AreFoundThere()
+        Dim root As String = Path.Combine(_dir, "dok")
+        Directory.CreateDirectory(root)
+        LanviVo.C_Optionen.SetText("DOK_IN_FILESYSTEM_POLTER", root)
+        C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Nord', 1)")
+        C_Data.ExecuteSQL("INSERT INTO POLTER (NUMMER, GUID, ID_HAB_KOPF) VALUES (N'12', '6f1c2a3b-0000-4000-8000-000000000012', 1)")
+        C_Data.ExecuteSQL("INSERT INTO POLTER_DOKUMENTE (ID_POLTER, DOKUMENT, DOKUMENT_FILE) VALUES (1, N'plan.pdf', @F)", {C_Data.ParBindVarBinary("F", New Byte() {1, 2, 3})})
+        Using f As New Form()
+            Call New C_Dok_File_Polter().ConvertFile(f)
+        End Using
+        ' The stored name gets the pile's prefix, as the file does.
+        Assert.Equal(New Byte() {1, 2, 3}, New C_Dok_File_Polter().GetDocumentByte(1))
+    End Sub
 End Class
