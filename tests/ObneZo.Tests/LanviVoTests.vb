@@ -167,4 +167,20 @@ Public Class LanviVoTests
         Assert.Equal(1, CInt(holders.Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub RequiredCheck_EmptyFieldsInAPanelAndBesideIt_ShowOneMessage()
+        C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'FE-GL-49', N'{0} fehlt', N'{0} fehlt')")
+        Using f As New Form(), gc As New DevExpress.XtraEditors.GroupControl()
+            Dim inner As New Panel()
+            inner.Controls.Add(New ObraBex.ucText With {.Name = "txtName", .ValueCaption = "Name", .ValueRequired = True})
+            gc.Controls.AddRange({inner, New ObraBex.ucText With {.Name = "txtOrt", .ValueCaption = "Ort", .ValueRequired = True}})
+            f.Controls.Add(gc)
+            f.Show()
+            Dim ok As Boolean = True
+            Dim shown As String = WithMessageLog(Sub() ok = C_Layout.RequiredCheckDX("", gc))
+            Assert.False(ok)
+            Assert.Single(System.Text.RegularExpressions.Regex.Matches(shown, "FE-GL-49"))
+        End Using
+    End Sub
+
 End Class
