@@ -229,6 +229,7 @@ Partial Public Class R_Auftrag
         Else
             ctl.PageUnit = System.Drawing.GraphicsUnit.Millimeter
         End If
+        ctl.Dispose()
 
         'Die reine Breite des Tabellenrahmens wird ermittelt, in Abhängigkeit mit Padding und Borderstärke
 
@@ -281,6 +282,7 @@ Partial Public Class R_Auftrag
                 With tblCaption.Rows(0).Cells(i)
                     backFontCaption = New System.Drawing.Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                     backColumnWidth = ctl.MeasureString(.Text, backFontCaption).Width * intColumnHeight + tblCaption.Padding.Left + tblCaption.Padding.Right
+                    backFontCaption.Dispose()
 
                     If backColumnWidth > 0 Then
                         If rowColumnWidth(i) = 0 OrElse backColumnWidth > rowColumnWidth(i) Then
@@ -296,6 +298,7 @@ Partial Public Class R_Auftrag
                     With tblMain.Rows(y).Cells(x)
                         backFontMain = New System.Drawing.Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(y + 1).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                         backColumnWidth = ctl.MeasureString(.Text, backFontMain).Width * intColumnHeight + tblMain.Padding.Left + tblMain.Padding.Right
+                        backFontMain.Dispose()
 
                         If backColumnWidth > 0 Then
                             If rowColumnWidth(x) = 0 OrElse backColumnWidth > rowColumnWidth(x) Then
