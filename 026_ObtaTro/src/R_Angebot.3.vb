@@ -130,6 +130,7 @@ Partial Public Class R_Angebot
         Else
             g.PageUnit = System.Drawing.GraphicsUnit.Millimeter
         End If
+        g.Dispose()
 
         Select Case tblMain.Name
             Case "XrTableHolzCaption", "XrTableHolz"
@@ -274,6 +275,7 @@ Partial Public Class R_Angebot
                     Dim measureFont As New Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold, FontStyle.Bold, FontStyle.Regular))
 
                     extent = g.MeasureString(.Text, measureFont)
+                    measureFont.Dispose()
                     curWidth = extent.Width * factor + tblCaption.Padding.Left + tblCaption.Padding.Right
                     If curWidth > 0.0F Then
                         ' Each column ends up with the widest text measured across the caption and
@@ -296,6 +298,7 @@ Partial Public Class R_Angebot
                         Dim measureFont As New Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(iRow + 1).Font.Bold, FontStyle.Bold, FontStyle.Regular))
 
                         extent = g.MeasureString(.Text, measureFont)
+                        measureFont.Dispose()
                         curWidth = extent.Width * factor + tblMain.Padding.Left + tblMain.Padding.Right
                         If curWidth > 0.0F Then
                             If bestWidths(iCol) = 0.0F OrElse curWidth > bestWidths(iCol) Then
