@@ -153,6 +153,7 @@ Partial Public Class R_RechSo
             myGraph.PageUnit = System.Drawing.GraphicsUnit.Millimeter
             reportUnitScaleFactor = 10
         End If
+        myGraph.Dispose()
 
         Select Case tblMain.Name
 
@@ -400,6 +401,7 @@ Partial Public Class R_RechSo
 
                 currentFont = New System.Drawing.Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                 currentSize = myGraph.MeasureString(currentCell.Text, currentFont)
+                currentFont.Dispose()
                 padd = tblCaption.Padding
                 currentTextWidth = currentSize.Width * reportUnitScaleFactor + padd.Left + padd.Right
                 ' Despite its name, currentCellHeight holds the measured width plus padding.
@@ -439,6 +441,7 @@ Partial Public Class R_RechSo
                         ' is the caption row.
                         currentFont = New System.Drawing.Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(currentRow + 1).Font.Bold, FontStyle.Bold, FontStyle.Regular))
                         currentSize = myGraph.MeasureString(currentCell.Text, currentFont)
+                        currentFont.Dispose()
                         padd = tblMain.Padding
                         currentTextWidth = currentSize.Width * reportUnitScaleFactor + padd.Left + padd.Right
                         currentCellHeight = currentTextWidth
