@@ -1763,7 +1763,7 @@ Partial Class R_BmKaufer
         Me.XrTableCell125.Name = "XrTableCell125"
         Me.XrTableCell125.StylePriority.UseBorders = False
         Me.XrTableCell125.StylePriority.UseTextAlignment = False
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell125.Summary = XrSummary1
         Me.XrTableCell125.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopRight
         Me.XrTableCell125.Weight = 0.1119083543015024R
@@ -1776,7 +1776,7 @@ Partial Class R_BmKaufer
         Me.XrTableCell126.Name = "XrTableCell126"
         Me.XrTableCell126.StylePriority.UseBorders = False
         Me.XrTableCell126.StylePriority.UseTextAlignment = False
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell126.Summary = XrSummary2
         Me.XrTableCell126.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopRight
         Me.XrTableCell126.Weight = 0.1605814628428236R
