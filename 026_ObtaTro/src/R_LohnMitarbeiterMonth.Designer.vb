@@ -409,7 +409,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.xrlTotalStdValue.StylePriority.UseBorders = False
         Me.xrlTotalStdValue.StylePriority.UseFont = False
         Me.xrlTotalStdValue.StylePriority.UseTextAlignment = False
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.xrlTotalStdValue.Summary = XrSummary1
         Me.xrlTotalStdValue.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
