@@ -347,7 +347,7 @@ Partial Class R_StehDM
         Me.XrTableCell259.Borders = DevExpress.XtraPrinting.BorderSide.Left Or DevExpress.XtraPrinting.BorderSide.Bottom
         Me.XrTableCell259.Name = "XrTableCell259"
         Me.XrTableCell259.StylePriority.UseBorders = False
-        Me.XrTableCell259.Text = "95 cm"
+        Me.XrTableCell259.Text = "94 cm"
         Me.XrTableCell259.Weight = 1.0R
         '
         'XrTableCell260
