@@ -385,7 +385,7 @@ Partial Public Class R_StehDM
         'XrTableCell353
         '
         Me.XrTableCell353.Borders = DevExpress.XtraPrinting.BorderSide.Left
-        Me.XrTableCell353.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "Iif(IsNull([SUM_STUCK]), 0 , [SUM_KUBATUR]/[SUM_STUCK] )")})
+        Me.XrTableCell353.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "Iif(IsNull([SUM_STUCK]) Or [SUM_STUCK] = 0, 0 , [SUM_KUBATUR]/[SUM_STUCK] )")})
         Me.XrTableCell353.Name = "XrTableCell353"
         Me.XrTableCell353.StylePriority.UseBorders = False
         Me.XrTableCell353.TextFormatString = "{0:#.00}"
