@@ -73,8 +73,9 @@ Partial Public Class R_WPV01
         ' "12,13" reads as 012, which is still 12.
         aT_CmpList = DALReport.C_Data.Table("SELECT  ACL4.ID_ADR , ACL3.ID_ADR , ACL2.ID_ADR, ACL1.ID_ADR,  ACL0.ID_ADR   FROM ACL LEFT JOIN ACL ACL0 ON ACL0.ID = ACL.ID_ACL_0  LEFT JOIN ACL ACL1 ON ACL1.ID = ACL.ID_ACL_1  LEFT JOIN ACL ACL2 ON ACL2.ID = ACL.ID_ACL_2  LEFT JOIN ACL ACL3 ON ACL3.ID = ACL.ID_ACL_3  LEFT JOIN ACL ACL4 ON ACL4.ID = ACL.ID_ACL_4  LEFT JOIN WPV_KOPF ON WPV_KOPF.ID_ACL =ACL.ID  WHERE WPV_KOPF.ID IN ( 0" & idList.Trim & " )")
         ' Columns run ACL4 to ACL0, so walking backwards prefers ACL0 and takes the first
-        ' non-empty address up the hierarchy. Only row 0 is read, so at least one header must
-        ' match.
+        ' non-empty address up the hierarchy. Only row 0 is read; with no matching header the
+        ' client address stays 0.
+        If aT_CmpList.Rows.Count = 0 Then Return
         For k As Integer = aT_CmpList.Columns.Count - 1 To 0 Step -1
             If aT_CmpList.Rows(0)(k).ToString <> "" Then
                 Me.pID_AdrMandant.Value = "0" & aT_CmpList.Rows(0)(k).ToString
