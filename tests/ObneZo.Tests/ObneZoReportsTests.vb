@@ -244,6 +244,19 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
+    Public Sub Pnrx_ForestCareContractWithoutOrganisation_SavesTheContract()
+        Exec("INSERT INTO ADR (KURZ, VORNAME, NAME, STRASSE, PLZ, ORT) VALUES (N'WALD', N'Eva', N'Wald', N'Bergweg 2', N'6800', N'Feldkirch')")
+        Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ADR) VALUES (N'WPV-11', 1)")
+
+        Dim r = Run(_connStr, "1", "1", "PNRX", "WPV01", "", "1")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.Contains("WPV-11", lines)
+        Assert.Contains("Eva Wald, Bergweg 2 ,6800 Feldkirch", lines)
+    End Sub
+
+    <Fact>
     Public Sub WrongArgumentCount_ShowsItsMessageAndEndsWithOne()
         Dim r = Run(_connStr, "1")
 
