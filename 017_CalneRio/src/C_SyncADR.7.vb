@@ -73,7 +73,7 @@ Partial Public Class C_SyncADR
                       & " GETDATE() , GETDATE() ," _
                       & IIf(ADR_DokumenteCollection(i).Element("DOKUMENT").Value = "", "NULL", "'" & Replace(ADR_DokumenteCollection(i).Element("DOKUMENT").Value, "'", "''") & "'") & "," _
                       & IIf(ADR_DokumenteCollection(i).Element("BEMERKUNG").Value = "", "NULL", "'" & Replace(ADR_DokumenteCollection(i).Element("BEMERKUNG").Value, "'", "''") & "'") & ")" _
-                      & "   SELECT IDENT_CURRENT('ADR_DOKUMENTE') "
+                      & "   SELECT SCOPE_IDENTITY() "
                 ADR_ID = DorlaVex.C_Data.Table(strSQL).Rows(0).Item(0) 'Identittätzwert zurückgeben und als ADR_ID merken
             Else
 
