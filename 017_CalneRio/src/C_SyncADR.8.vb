@@ -136,7 +136,7 @@ Partial Public Class C_SyncADR
                      IIf(BANK(x).Element("DAT_BIS").Value.ToString = "", "NULL", " CONVERT(datetime, '" & Replace(BANK(x).Element("DAT_BIS").Value.ToString, "'", "''") & "', 104)") & "," &
                      IIf(CBool(BANK(x).Element("STANDART").Value.ToString), 1, 0) & ", " &
                      IIf(CBool(BANK(x).Element("UNZULASSIG").Value.ToString), 1, 0) & " ) " &
-                     " SELECT IDENT_CURRENT('ADR_BANK') "
+                     " SELECT SCOPE_IDENTITY() "
 
                BANK_ID = Table(strSQL).Rows(0).Item(0)
 
