@@ -198,7 +198,7 @@ Partial Public Class C_SyncADR
 
                 ' The WKT text and SRID go to STGeomFromText; an empty SRID becomes 0 through Val.
                 ' The new identity is read in the same batch.
-                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , geometry::STGeomFromText('" & Replace(qGEOS.ElementAt(index_Geo).Elements("GEO").Value.ToString, "'", "''") & "'," & Val(qGEOS.ElementAt(index_Geo).Elements("SRID").Value.ToString) & "))  SELECT IDENT_CURRENT('GEO_POSITION') "
+                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES(" & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , geometry::STGeomFromText('" & Replace(qGEOS.ElementAt(index_Geo).Elements("GEO").Value.ToString, "'", "''") & "'," & Val(qGEOS.ElementAt(index_Geo).Elements("SRID").Value.ToString) & "))  SELECT SCOPE_IDENTITY() "
                 NewID_GEO_POSITION = Table(strSQL).Rows(0)(0)
 
                 strSQL = " INSERT INTO T_GEMARKUNG_GEO   (ID_T_GEMARKUNG,TYP,INFO,ID_GEO_POSITION )  " &
