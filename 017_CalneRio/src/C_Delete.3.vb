@@ -10,8 +10,8 @@ Partial Public Class C_Delete
     ''' <summary>
     ''' Each IDs-based delete in this class follows one pattern. It asks once for confirmation,
     ''' splits IDs on commas and deletes each entry through its own stored procedure in its own
-    ''' transaction. It returns False only when the user declines. After a Yes it returns True
-    ''' however the single deletes went, because each failure is shown and rolled back on its own.
+    ''' transaction. It returns False when the user declines or a single delete fails; each failure
+    ''' is shown and rolled back on its own.
     ''' </summary>
     Public Shared Function T_BEITRAGTYP(IDs As String) As Boolean
         T_BEITRAGTYP = True
@@ -35,7 +35,6 @@ Partial Public Class C_Delete
                             ' the procedure's parameter name.
                             C_Data.ExecuteSQL("wfp_T_BEITRAGTYP_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_BEITRAGTYP = True
                             ' Commit comes last in the Try, so an exception from the procedure or
                             ' from Commit itself lands in the Catch and is rolled back.
                             C_Data.Commit()
@@ -46,6 +45,7 @@ Partial Public Class C_Delete
                             ' Rollback ends the open transaction before the loop moves on and
                             ' begins the next one.
                             C_Data.Rollback()
+                            T_BEITRAGTYP = False
                         End Try
                     Next
                 End If
@@ -70,11 +70,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_AUFTRAG_STATUS_DEL", _
                                 C_Data.ParBindInt32("ID", strArr(i)))
-                            T_AUFTRAG_STATUS = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_AUFTRAG_STATUS = False
                         End Try
                     Next
                 End If
@@ -100,11 +100,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_AUFTRAG_PRIORITAT_DEL", _
                                 C_Data.ParBindInt32("ID", strArr(i)))
-                            T_AUFTRAG_PRIORITAT = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_AUFTRAG_PRIORITAT = False
                         End Try
                     Next
                 End If
@@ -129,11 +129,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_KAT_WPV_DEL", _
                                 C_Data.ParBindInt32("ID", strArr(i)))
-                            T_KAT_WPV = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_KAT_WPV = False
                         End Try
                     Next
                 End If
@@ -160,11 +160,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_MITGLIEDSART_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_MITGLIEDSART = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_MITGLIEDSART = False
                         End Try
                     Next
                 End If
@@ -190,11 +190,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_STEUERART_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_STEUERART = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_STEUERART = False
                         End Try
                     Next
                 End If
@@ -221,11 +221,11 @@ Partial Public Class C_Delete
                             ' stay in step with the procedure's parameter.
                             C_Data.ExecuteSQL("wfp_T_WEGEZUSTAND_DEL", _
                               C_Data.ParBindInt32("pID", strArr(i)))
-                            T_WEGEZUSTAND = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_WEGEZUSTAND = False
                         End Try
                     Next
                 End If
@@ -250,11 +250,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_EIGENTUMSART_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_EIGENTUMSART = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_EIGENTUMSART = False
                         End Try
                     Next
                 End If
@@ -280,11 +280,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ZERT_ART_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_ZERT_ART = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_ZERT_ART = False
                         End Try
                     Next
                 End If
@@ -309,11 +309,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_KAT_JOURNAL_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_KAT_JOURNAL = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_KAT_JOURNAL = False
                         End Try
                     Next
                 End If
@@ -342,11 +342,11 @@ Partial Public Class C_Delete
                             ' stay in step with the procedure's parameter.
                             C_Data.ExecuteSQL("wfp_T_GESCHAEFTSFALL_DEL", _
                               C_Data.ParBindInt32("pID", strArr(i)))
-                            T_GESCHAEFTSFALL = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_GESCHAEFTSFALL = False
                         End Try
                     Next
                 End If
@@ -372,11 +372,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_GKL_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_GKL = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_GKL = False
                         End Try
                     Next
                 End If
@@ -401,11 +401,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_MONAT_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_MONAT = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_MONAT = False
                         End Try
                     Next
                 End If
@@ -453,11 +453,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_NETTOTAGE_DEL", _
                              C_Data.ParBindInt32("ID", strArr(i)))
-                            T_NETTOTAGE = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_NETTOTAGE = False
                         End Try
                     Next
                 End If
@@ -483,11 +483,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_LIEFERART_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_LIEFERART = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_LIEFERART = False
                         End Try
                     Next
                 End If
@@ -512,11 +512,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_TEXTBAUSTEIN_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_TEXTBAUSTEIN = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_TEXTBAUSTEIN = False
                         End Try
                     Next
                 End If
@@ -541,11 +541,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ABFUHR_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_ABFUHR = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_ABFUHR = False
                         End Try
                     Next
                 End If
@@ -570,11 +570,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ORTSVERBAND_WBV_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_ORTSVERBAND_WBV = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_ORTSVERBAND_WBV = False
                         End Try
                     Next
                 End If
@@ -599,11 +599,11 @@ Partial Public Class C_Delete
                         Try
                             C_Data.ExecuteSQL("wfp_T_ABFUHRSTATUS_DEL", _
                               C_Data.ParBindInt32("ID", strArr(i)))
-                            T_ABFUHRSTATUS = True
                             C_Data.Commit()
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
                             C_Data.Rollback()
+                            T_ABFUHRSTATUS = False
                         End Try
                     Next
                 End If
