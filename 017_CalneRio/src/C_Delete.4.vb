@@ -30,13 +30,13 @@ Partial Public Class C_Delete
                         ' next ID.
                         Try
                             C_Data.ExecuteSQL("wfp_T_STEH_HS_GR_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             ' The exception text goes after the message key, on a new line and
                             ' inside braces. The rollback runs only once this call returns.
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -44,8 +44,6 @@ Partial Public Class C_Delete
                 bl = False
             End If
         End If
-        ' True means only that the user confirmed. Failed deletes are reported inside the loop but
-        ' never turn the result to False.
         Return bl
     End Function
 
@@ -63,11 +61,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_STEH_WUCHSREGION_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -92,11 +90,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_STEH_BHD_STUFEN_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -121,11 +119,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_EINSCHLAGSART_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -138,7 +136,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Same confirm-then-delete flow as T_STEH_HS_GR, one transaction per ID, through
-    ''' wfp_T_FARBE_DEL. It still returns True after failed deletes.
+    ''' wfp_T_FARBE_DEL.
     ''' </summary>
     Public Shared Function T_FARBE(IDs As String) As Boolean
         Dim bl As Boolean = True
@@ -152,11 +150,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_FARBE_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -183,11 +181,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_KALAMITAET_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -217,11 +215,11 @@ Partial Public Class C_Delete
                             ' other methods, so the name must stay in step with
                             ' wfp_T_NATIONEN_DEL's own parameter.
                             C_Data.ExecuteSQL("wfp_T_NATIONEN_DEL", C_Data.ParBindInt32("pId", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -248,11 +246,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_HABART_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -279,11 +277,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_KLST_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -310,11 +308,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_RUECKEART_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -341,11 +339,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_ZUGANGSART_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -372,11 +370,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_OBJEKT_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -403,11 +401,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_PROJEKT_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -434,11 +432,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_BUNDESLAND_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -465,11 +463,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_VERFAHREN_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -496,11 +494,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_ERFASSUNGSART_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -527,11 +525,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_RELTABLE_TYP_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
@@ -558,11 +556,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_RELTABLE_DEL", C_Data.ParBindInt32("ID", sValue(ii)))
-                            bl = True
                             C_Data.Commit()
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ErrOk, "", "")
                             C_Data.Rollback()
+                            bl = False
                         End Try
                     Next
                 End If
