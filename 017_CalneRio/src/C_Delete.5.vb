@@ -48,9 +48,8 @@ Partial Public Class C_Delete
     End Function
     ''' <summary>
     ''' Deletes each ID in a comma-separated list through wfp_MODELS_DEL after a Yes/No
-    ''' confirmation, one transaction per ID. ok only changes when the user declines or after a
-    ''' successful delete. The catch leaves it as it was, so the result is False only when the
-    ''' user declines, and failed IDs are reported only through the message box.
+    ''' confirmation, one transaction per ID. The result is False when the user declines or a
+    ''' delete fails; failed IDs are also reported through the message box.
     ''' </summary>
     Public Shared Function MODELS_F_A(IDs As String) As Boolean
         Dim ok As Boolean = True
@@ -78,13 +77,13 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_MODELS_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     ' Commit sits inside the Try, so a failing commit is also caught and
                     ' rolled back.
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -119,11 +118,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_LANDKREIS_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -158,11 +157,11 @@ Partial Public Class C_Delete
                     ' The parameter here is named pId rather than ID, and it has to match the
                     ' name wfp_T_GEMEINDE_DEL declares.
                     C_Data.ExecuteSQL("wfp_T_GEMEINDE_DEL", C_Data.ParBindInt32("pId", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -196,11 +195,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_RINDENKENNZ_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -234,11 +233,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_STKL_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -273,11 +272,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_BLZ_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -311,11 +310,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_KAT_ADRESS_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -350,11 +349,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_KONTO_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -403,11 +402,11 @@ Partial Public Class C_Delete
                         C_Data.ExecuteSQL(CStr("DELETE FROM GEO_POSITION WHERE ID =0" & dt.Rows(i)(0)))
                     Next
 
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -438,11 +437,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_WAEHRUNG_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -474,11 +473,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_QUASATOR_PLANUNG_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -513,11 +512,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_GEMARKUNG_DEL", C_Data.ParBindInt32("ID", Id2s(inti)), C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -550,11 +549,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_HOLZART_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -588,11 +587,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_HOLZSORTE_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -626,11 +625,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_T_RECHNUNGSART_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -663,11 +662,11 @@ Partial Public Class C_Delete
                 Try
 
                     C_Data.ExecuteSQL("wfp_TSM_HAG_FORD_DEL", C_Data.ParBindInt32("ID", Id2s(inti)))
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
@@ -707,11 +706,11 @@ Partial Public Class C_Delete
 
                     End Select
 
-                    ok = True
                     C_Data.Commit()
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.ok_, "", "")
                     C_Data.Rollback()
+                    ok = False
                 End Try
 
             Next
