@@ -4,10 +4,9 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Deletes each ID of the comma-separated IDs through wfp_TSM_GKLG_FORD_DEL after one
-    ''' confirmation. Returns False only when the answer is not Yes. After Yes it returns True even
-    ''' if some or all deletes fail, because each failure is shown in a message box and rolled back
-    ''' without changing the result. Example: IDs "4,7,9" with 7 failing leaves 4 and 9 deleted,
-    ''' reports 7, and returns True.
+    ''' confirmation. Returns False when the answer is not Yes or a delete fails; each failure is
+    ''' shown in a message box and rolled back. Example: IDs "4,7,9" with 7 failing leaves 4 and 9
+    ''' deleted, reports 7, and returns False.
     ''' </summary>
     Public Shared Function TSM_GKLG_FORD(
     ByVal IDs As String) As Boolean
@@ -42,7 +41,6 @@ Partial Public Class C_Delete
                             ' own.
                             WfpData.ExecuteSQL("wfp_TSM_GKLG_FORD_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             ' Commit sits inside the Try, so a failing commit is reported and
                             ' rolled back the same way as a failing delete.
                             WfpData.Commit()
@@ -52,6 +50,7 @@ Partial Public Class C_Delete
                             ' still open while it is displayed.
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -70,8 +69,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Only INDEX_FREI = 1 runs a delete, through wfp_TSM_GKLG_FREE_1_DEL. Any other value still
-    ''' asks for confirmation, opens and commits one empty transaction per ID, and returns True
-    ''' after Yes.
+    ''' asks for confirmation and opens and commits one empty transaction per ID.
     ''' </summary>
     Public Shared Function TSM_GKLG_FREI(
         ByVal INDEX_FREI As Integer,
@@ -101,11 +99,11 @@ Partial Public Class C_Delete
                                 Case Else
                                     'nichts
                             End Select
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -122,7 +120,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_STKLG_FORD_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_STKLG_FORD(
         ByVal IDs As String) As Boolean
@@ -144,11 +142,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_STKLG_FORD_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -165,7 +163,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_STKLG_FREE_1_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_STKLG_FREE_1(
         ByVal IDs As String) As Boolean
@@ -187,11 +185,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_STKLG_FREE_1_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -208,7 +206,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_STKLG_WPV_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_STKLG_WPV(
         ByVal IDs As String) As Boolean
@@ -230,11 +228,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_STKLG_WPV_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
                 End If
@@ -250,7 +248,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_HSG_FORD_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_HSG_FORD(
         ByVal IDs As String) As Boolean
@@ -272,11 +270,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_HSG_FORD_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -293,7 +291,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Only INDEX_FREI = 1 deletes, through wfp_TSM_HSG_FREE_1_DEL. Other values commit one empty
-    ''' transaction per ID and return True after Yes.
+    ''' transaction per ID.
     ''' </summary>
     Public Shared Function TSM_HSG_FREI(
         ByVal INDEX_FREI As Integer,
@@ -321,11 +319,11 @@ Partial Public Class C_Delete
                                 Case Else
                                     'nichts
                             End Select
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -342,7 +340,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_HAG_WPV_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_HAG_WPV(
         ByVal IDs As String) As Boolean
@@ -364,11 +362,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_HAG_WPV_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -411,11 +409,11 @@ Partial Public Class C_Delete
                             ' Text that is not a number, including the empty entry from an empty
                             ' IDs, throws in CInt and ends up in the Catch.
                             WfpData.ExecuteSQL("DELETE FROM TSM_NAG WHERE ID = " & CInt(idList(idxid)).ToString())
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -432,7 +430,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_GKLG_WPV_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_GKLG_WPV(
         ByVal IDs As String) As Boolean
@@ -454,11 +452,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_GKLG_WPV_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -475,7 +473,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_TSM_HSG_WPV_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function TSM_HSG_WPV(
         ByVal IDs As String) As Boolean
@@ -497,11 +495,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_TSM_HSG_WPV_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -518,7 +516,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_ME_DEL in its own transaction. Returns
-    ''' False only when the answer is not Yes.
+    ''' False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_ME(
     ByVal IDs As String) As Boolean
@@ -541,11 +539,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_ME_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -562,7 +560,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_NA_DEL in its own transaction. Returns
-    ''' False only when the answer is not Yes.
+    ''' False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_NA(
     ByVal IDs As String) As Boolean
@@ -585,11 +583,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_NA_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -606,7 +604,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_TYP_AUTA_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_TYP_AUTA(
     ByVal IDs As String) As Boolean
@@ -629,11 +627,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_TYP_AUTA_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -650,7 +648,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_MASSNAHME_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_MASSNAHME(
         ByVal IDs As String) As Boolean
@@ -673,11 +671,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_MASSNAHME_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -694,7 +692,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_FWJ_DEL in its own transaction. Returns
-    ''' False only when the answer is not Yes.
+    ''' False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_FWJ(
         ByVal IDs As String) As Boolean
@@ -717,11 +715,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_FWJ_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -738,7 +736,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_GR_ADRESS_DEL in its own transaction.
-    ''' Returns False only when the answer is not Yes.
+    ''' Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_GR_ADRESS(
         ByVal IDs As String) As Boolean
@@ -761,11 +759,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_GR_ADRESS_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
@@ -782,7 +780,7 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Confirms once, then deletes each ID through wfp_T_GR_ADRESS_UNTERBEREICH_DEL in its own
-    ''' transaction. Returns False only when the answer is not Yes.
+    ''' transaction. Returns False when the answer is not Yes or a delete fails.
     ''' </summary>
     Public Shared Function T_GR_ADRESS_UNTERBEREICH(
         ByVal IDs As String) As Boolean
@@ -805,11 +803,11 @@ Partial Public Class C_Delete
                         Try
                             WfpData.ExecuteSQL("wfp_T_GR_ADRESS_UNTERBEREICH_DEL",
                                 WfpData.ParBindInt32("ID", idList(idxid)))
-                            successfull = True
                             WfpData.Commit()
                         Catch exSQL As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & exSQL.Message & "}", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                             WfpData.Rollback()
+                            successfull = False
                         End Try
                     Next
 
