@@ -5,9 +5,8 @@ Partial Public Class C_Delete
 
     ''' <summary>
     ''' Asks once for confirmation, then deletes each comma-separated ID through
-    ''' wfp_T_GR_ADRESS_BEREICH_DEL in its own transaction. Returns False only when the user answers
-    ''' No. After a Yes it returns True even if some or all deletes failed, because failures are
-    ''' reported in a dialog rather than through the result.
+    ''' wfp_T_GR_ADRESS_BEREICH_DEL in its own transaction. Returns False when the user answers No
+    ''' or a delete fails; failures are also reported in a dialog.
     ''' </summary>
     Public Shared Function T_GR_ADRESS_BEREICH(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -28,7 +27,6 @@ Partial Public Class C_Delete
                             ' earlier iterations stay deleted, and the loop carries on with the
                             ' next ID.
                             C_Data.ExecuteSQL("wfp_T_GR_ADRESS_BEREICH_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             ' Commit is inside the Try, so a failed commit is also reported and
                             ' rolled back.
                             C_Data.Commit()
@@ -39,6 +37,7 @@ Partial Public Class C_Delete
                             ' Rollback runs only after the modal dialog is closed, so the failed
                             ' transaction stays open while the message is on screen.
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -46,14 +45,13 @@ Partial Public Class C_Delete
                 Erg = False
             End If
         End If
-        ' True here means the user confirmed, not that every row was deleted.
         Return Erg
     End Function
 
 
     ''' <summary>
     ''' Same confirm-then-delete flow as T_GR_ADRESS_BEREICH, using wfp_T_MWST_DEL. Returns False
-    ''' only when the user declines.
+    ''' when the user declines or a delete fails.
     ''' </summary>
     Public Shared Function T_MWST(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -67,11 +65,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_MWST_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -99,11 +97,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_KUBATURA_AUTA_MAREK_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -116,7 +114,7 @@ Partial Public Class C_Delete
 
 
     ''' <summary>
-    ''' Same flow, using wfp_T_ABSCHLAG_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_T_ABSCHLAG_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function T_ABSCHLAG(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -130,11 +128,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_ABSCHLAG_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -146,7 +144,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_T_ABSCHLAG_TYP_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_T_ABSCHLAG_TYP_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function T_ABSCHLAG_TYP(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -160,11 +158,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_T_ABSCHLAG_TYP_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -177,7 +175,7 @@ Partial Public Class C_Delete
 
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_RINDENABZUG_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_RINDENABZUG_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_RINDENABZUG(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -191,11 +189,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_RINDENABZUG_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -207,7 +205,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_ERFASSART_ME_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_ERFASSART_ME_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_ERFASSART_ME(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -221,11 +219,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_ERFASSART_ME_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -237,7 +235,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_UFAKT_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_UFAKT_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_UFAKT(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -251,11 +249,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_UFAKT_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -267,7 +265,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_UFAKT_MWH_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_UFAKT_MWH_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_UFAKT_MWH(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -281,11 +279,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_UFAKT_MWH_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -329,7 +327,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_PLZ_ORT_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_PLZ_ORT_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_PLZ_ORT(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -343,11 +341,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_PLZ_ORT_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -359,7 +357,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_ERFASSART_RINDENKZ_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_ERFASSART_RINDENKZ_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_ERFASSART_RINDENKZ(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -373,11 +371,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_ERFASSART_RINDENKZ_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -389,7 +387,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_ERFASSART_HS_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_ERFASSART_HS_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_ERFASSART_HS(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -403,11 +401,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_ERFASSART_HS_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -419,7 +417,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_HS_HA_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_HS_HA_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_HS_HA(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -433,11 +431,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_HS_HA_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -449,7 +447,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_HS_GKL_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_HS_GKL_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_HS_GKL(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -463,11 +461,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_HS_GKL_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -479,7 +477,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_STEH_HS_VERTEILUNG_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_STEH_HS_VERTEILUNG_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_STEH_HS_VERTEILUNG(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -493,11 +491,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_STEH_HS_VERTEILUNG_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -509,7 +507,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_LAENGENSORTE_DEL. Returns False only when the user declines.
+    ''' Same flow, using wfp_TSP_LAENGENSORTE_DEL. Returns False if declined or a delete fails.
     ''' </summary>
     Public Shared Function TSP_LAENGENSORTE(IDs As String) As Boolean
         Dim Erg As Boolean = True
@@ -523,11 +521,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_LAENGENSORTE_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
@@ -539,7 +537,7 @@ Partial Public Class C_Delete
     End Function
 
     ''' <summary>
-    ''' Same flow, using wfp_TSP_KURS_WAEHRUNG_DEL. Returns False only when the user declines, and a
+    ''' Same flow, using wfp_TSP_KURS_WAEHRUNG_DEL. Returns False if declined or a delete fails, and a
     ''' failed ID does not stop the remaining ones.
     ''' </summary>
     Public Shared Function TSP_KURS_WAEHRUNG(IDs As String) As Boolean
@@ -554,11 +552,11 @@ Partial Public Class C_Delete
                         C_Data.BeginTransaction()
                         Try
                             C_Data.ExecuteSQL("wfp_TSP_KURS_WAEHRUNG_DEL", {C_Data.ParBindInt32("ID", myIDs(i))})
-                            Erg = True
                             C_Data.Commit()
                         Catch Exp As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & Exp.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Erg = False
                         End Try
                     Next
                 End If
