@@ -33,18 +33,16 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_TSP_STEH_WR_HA_TARIFNR_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					' The message is shown while the transaction is still open, and Rollback runs
 					' only after the user dismisses it.
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
-		' The result reflects only the confirmation: True once the user answered Yes, False
-		' otherwise. A failed deletion is reported by message and does not change it.
 		Return bolCancel
 	End Function
 	''' <summary>
@@ -66,11 +64,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_TSP_STEH_TARIFTABELLE_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -94,11 +92,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_TSP_HS_STKL_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -123,11 +121,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_TSP_STEH_HS_VERT_GR_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -154,11 +152,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_TSP_T_KAT_ADRESS_JALVEVIA_ADRESS_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -183,15 +181,13 @@ Partial Public Class C_Delete
 				' header and its details all stay in place.
 				C_Data.ExecuteSQL("DELETE FROM SOLLSTUNDEN WHERE ID_SOLLSTUNDEN_KOPF =" & IdItem)
 				C_Data.ExecuteSQL("DELETE FROM SOLLSTUNDEN_KOPF WHERE ID =" & IdItem)
-				bolCancel = True
 				C_Data.Commit()
 			Catch ex As Exception
 				C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 				C_Data.Rollback()
+				bolCancel = False
 			End Try
 		End If
-		' As in the list methods, True means only that the user confirmed, not that both deletes
-		' succeeded.
 		Return bolCancel
 	End Function
 #End Region
@@ -215,11 +211,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_BEREICH_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -243,11 +239,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_GRUPPE_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -271,11 +267,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_TAETIGKEIT_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -299,11 +295,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_KOSTENART_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -328,11 +324,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_ERLOSART_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -356,11 +352,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_ZAHLART_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -384,11 +380,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_KOSTENTRAEGER_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -413,11 +409,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_LOHNARTEN_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -442,11 +438,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_KOSTENFAKTOR_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -471,11 +467,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_STUNDENFAKTOR_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -500,11 +496,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_PROJEKT_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
@@ -529,11 +525,11 @@ Partial Public Class C_Delete
 				C_Data.BeginTransaction()
 				Try
 					C_Data.ExecuteSQL("midetor_T_KLR_MITARBEIT_FUNKT_DEL", C_Data.ParBindInt32("ID", colID(i)))
-					bolCancel = True
 					C_Data.Commit()
 				Catch ex As Exception
 					C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OK, "", "")
 					C_Data.Rollback()
+					bolCancel = False
 				End Try
 			Next
 		End If
