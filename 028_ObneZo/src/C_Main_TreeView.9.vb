@@ -149,12 +149,12 @@ Partial Public Class C_Main_TreeView
                                 For w As Integer = 0 To dtFwj.Rows.Count - 1
                                     Dim newWpvPlan_ID As String = ""
                                     ' Each entry is copied with the new header ID. The new row's
-                                    ' ID is read with IDENT_CURRENT in the same batch and is
+                                    ' ID is read with SCOPE_IDENTITY in the same batch and is
                                     ' needed for the date update below.
-                                    strSql = "INSERT INTO WPV_PLAN (ID_WPV_KOPF, " & FeldNamen & ") SELECT " & newID & " AS ID_WPV_KOPF, " & FeldNamen & " FROM WPV_PLAN WHERE WPV_PLAN.ID = 0" & dtFwj.Rows(w)("ID").ToString & " SELECT IDENT_CURRENT('WPV_PLAN') "
+                                    strSql = "INSERT INTO WPV_PLAN (ID_WPV_KOPF, " & FeldNamen & ") SELECT " & newID & " AS ID_WPV_KOPF, " & FeldNamen & " FROM WPV_PLAN WHERE WPV_PLAN.ID = 0" & dtFwj.Rows(w)("ID").ToString & " SELECT SCOPE_IDENTITY() "
 
                                     newWpvPlan_ID = CStr(C_Data.Table(strSql).Rows(0)(0))
-                                    If CBool(dtFwj.Rows(w)("JAHR_WIEDERKEHR")) Then
+                                    If Not IsDBNull(dtFwj.Rows(w)("JAHR_WIEDERKEHR")) AndAlso CBool(dtFwj.Rows(w)("JAHR_WIEDERKEHR")) Then
                                         Dim datePlan As String = dtFwj.Rows(w)("DATUM_PLAN").ToString
                                         If datePlan <> "" Then
                                             strSql = " SELECT T_FWJ.DATE_FROM FROM T_FWJ WHERE T_FWJ.ID =0" & Message
@@ -168,8 +168,8 @@ Partial Public Class C_Main_TreeView
                                             ' as dd.mm.yyyy. In a fiscal year spanning two
                                             ' calendar years, every recurring date still gets the
                                             ' start year. A 29 February moved into a non-leap year
-                                            ' makes the CONVERT fail.
-                                            datePlan = CStr(CDate(dtFwj.Rows(w)("DATUM_PLAN")).Day) & "." & CStr(CDate(dtFwj.Rows(w)("DATUM_PLAN")).Month) & "." & strYear
+                                            ' becomes the 28th.
+                                            datePlan = CStr(Math.Min(CDate(dtFwj.Rows(w)("DATUM_PLAN")).Day, Date.DaysInMonth(intYear, CDate(dtFwj.Rows(w)("DATUM_PLAN")).Month))) & "." & CStr(CDate(dtFwj.Rows(w)("DATUM_PLAN")).Month) & "." & strYear
                                             strSql = "UPDATE WPV_PLAN SET  DATUM_PLAN = CONVERT(DATETIME,'" & datePlan & "',104) WHERE WPV_PLAN.ID =0" & newWpvPlan_ID
                                             C_Data.ExecuteSQL(strSql)
                                         End If
