@@ -67,6 +67,25 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
+    Public Sub Init_QGISfile_WritesTheExtentWithADecimalPoint_UnderAGermanCulture()
+        C_SharedData.ID_User = 3
+        C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (GEO) VALUES ('POLYGON ((10.5 20, 30 20, 30 40.25, 10.5 40.25, 10.5 20))')")
+        C_Data.ExecuteSQL("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR, ID_GEO_POSITION) VALUES (7, 1)")
+        C_Data.ExecuteSQL("INSERT INTO GIS_EXPORT (ID_USERS, ID_T_QUASATOR, KENNUNG_HERKUNFT) VALUES (3, 7, 'ADR_WO')")
+        Dim qgs As String = Path.Combine(_dir, "adr.qgs")
+        File.WriteAllText(qgs, "<qgis><mapcanvas><extent><xmin>0</xmin><ymin>0</ymin><xmax>1</xmax><ymax>1</ymax></extent></mapcanvas></qgis>")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            C_Map.Init_QGISfile(qgs, "ADR_WO", "12", "")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim extent = XDocument.Load(qgs).<qgis>.<mapcanvas>.<extent>.Single()
+        Assert.Equal("10.5 40.25", extent.<xmin>.Value & " " & extent.<ymax>.Value)
+    End Sub
+
+    <Fact>
     Public Sub SetProxy_TakesTheProxyOfTheIni_AndRefusesOneWithoutPort()
         Dim ini As String = Path.Combine(_dir, "ObneZo_ini.xml")
         Dim iniBefore As String = C_SharedData.IniFilePath
