@@ -499,4 +499,26 @@ Public Class VertragJobsTests
         Assert.Equal({"Zaunbau 2027-03-01", "Mahd 2027-06-15"}, p.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & CDate(r(1)).ToString("yyyy-MM-dd")).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub WALDPFLEGEVERTRAGE_Copy_ARecurringPlanOnTheLeapDay_IsCopiedToTheLastDayOfFebruary()
+        For Each y In {2028, 2029}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_FWJ (KURZ, NUMMER, DATE_FROM, DATE_TO, LDNR) VALUES (N'" & y & "', N'" & y & "', '" & y & "-01-01', '" & y & "-12-31', " & y & ")")
+        Next
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_KOPF (NUMMER, ID_ADR, ID_T_FWJ) VALUES (N'W-1', 7, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WPV_PLAN (ID_WPV_KOPF, BESCHREIBUNG, DATUM_PLAN, JAHR_WIEDERKEHR) VALUES (1, N'Kontrolle', '2028-02-29', 1)")
+        ' The ribbon's copy of the focused contract asks for the year: the user takes 2029.
+        Dim failure As New List(Of Exception)
+        Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
+            Using LogistikJobs2Tests.OnDialog(Of ObraBex.GridHelp)(Sub(g)
+                                                                      Dim gv = CType(M(g, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                                                      gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("NUMMER").ToString = "2029")
+                                                                      M(g, "bOK").PerformClick()
+                                                                  End Sub, failure)
+                Assert.Equal(2, CalneRio.C_Waldpflegevertrag.Copy("1", main))
+            End Using
+        End Using
+        Assert.Empty(failure)
+        Assert.Equal("Kontrolle 2029-02-28", String.Join(" ", DorlaVex.C_Data.Table("SELECT BESCHREIBUNG, DATUM_PLAN FROM WPV_PLAN WHERE ID_WPV_KOPF = 2").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & CDate(r(1)).ToString("yyyy-MM-dd"))))
+    End Sub
+
 End Class
