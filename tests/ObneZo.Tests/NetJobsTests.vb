@@ -226,6 +226,16 @@ Public Class NetJobsTests
         Assert.Equal(3, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM ADR_JOURNAL WHERE BETREFF = N'Holzmarkt 2027'").Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub A5_MailWithAnApostropheInItsSubject_IsJournaledAsTyped()
+        MailAccount("USER")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example')")
+        Using MailDialog(Nothing, "Holz für's Sägewerk")
+            RunInNode("ADR_ALL", "bbiEmailErzeugen")
+        End Using
+        Assert.Equal({"Holz für's Sägewerk"}, DorlaVex.C_Data.Table("SELECT BETREFF FROM ADR_JOURNAL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
     ''' <summary>The user may write the node pTag (its rights).</summary>
     Private Shared Sub WriteRight(ByVal pTag As String)
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (@T, 1, 1)", {DorlaVex.C_Data.ParBindNVarCh("T", 100, pTag)})
