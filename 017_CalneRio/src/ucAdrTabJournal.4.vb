@@ -82,7 +82,7 @@ Partial Public Class ucAdrTabJournal
                         If System.IO.File.Exists(vstrFilenameComplete) Then System.IO.File.Delete(vstrFilenameComplete)
 
                         Dim newFile As New System.IO.FileStream(vstrFilenameComplete, IO.FileMode.Create, IO.FileAccess.Write)
-                        newFile.Write(rawData, 0, UBound(rawData) - 1)
+                        newFile.Write(rawData, 0, rawData.Length)
                         ' The stream must be closed before OpenFile so the opening program reads
                         ' the complete file.
                         newFile.Close() ' WICHTIG!
