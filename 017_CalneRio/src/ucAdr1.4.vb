@@ -505,6 +505,8 @@ Partial Public Class ucAdr1
             ' district.
             If ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString = "" Then
                 uchBundesland.ValueID = ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString
+                uchBundesland.Value = ""
+                uchBundesland.ValueLong = ""
                 uchBundesland_ValueChanged()
             Else
                 uchBundesland.ValueID = ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString
@@ -546,7 +548,8 @@ Partial Public Class ucAdr1
 
                 If ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString = "" Then
                     uchBundesland.ValueID = ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString
-
+                    uchBundesland.Value = ""
+                    uchBundesland.ValueLong = ""
                     uchBundesland_ValueChanged()
                 Else
                     uchBundesland.ValueID = ptable.Rows(0).Item("ID_T_BUNDESLAND").ToString
