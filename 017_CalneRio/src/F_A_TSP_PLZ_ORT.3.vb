@@ -424,7 +424,9 @@ Partial Public Class F_A_TSP_PLZ_ORT
             If tblPlzOrtBundeslandLandkreis.Rows(0)("ID_T_BUNDESLAND").ToString() = "" Then
                 '
                 uchBundesland.ValueID = tblPlzOrtBundeslandLandkreis.Rows(0)("ID_T_BUNDESLAND").ToString()
-                ' The match has no state, so the state ID is set empty and the district cleared,
+                uchBundesland.Value = ""
+                uchBundesland.ValueLong = ""
+                ' The match has no state, so the state is set empty and the district cleared,
                 ' while the place stays filled.
                 uchBundesland_ValueChanged()
                 Exit Sub
