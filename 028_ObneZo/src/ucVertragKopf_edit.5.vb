@@ -371,10 +371,11 @@ Partial Public Class ucVertragKopf_edit
         ' fields unchanged.
         If dt.Rows.Count = 1 Then
             uctORTES.Value = dt.Rows(0)("ORT").ToString
-            ' When the postcode has no Bundesland, only ValueID is written, and Value and
-            ' ValueLong keep their previous text.
+            ' When the postcode has no Bundesland, the Bundesland is emptied.
             If dt.Rows(0)("ID_T_BUNDESLAND").ToString = "" Then
                 uchBundeslandES.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
+                uchBundeslandES.Value = ""
+                uchBundeslandES.ValueLong = ""
             Else
                 uchBundeslandES.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
                 uchBundeslandES.Value = dt.Rows(0)("BUNDES_KURZ").ToString
@@ -404,6 +405,8 @@ Partial Public Class ucVertragKopf_edit
                 uctORTES.Value = dt.Rows(0)("ORT").ToString
                 If dt.Rows(0)("ID_T_BUNDESLAND").ToString = "" Then
                     uchBundeslandES.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
+                    uchBundeslandES.Value = ""
+                    uchBundeslandES.ValueLong = ""
                 Else
                     uchBundeslandES.ValueID = dt.Rows(0)("ID_T_BUNDESLAND").ToString
                     uchBundeslandES.Value = dt.Rows(0)("BUNDES_KURZ").ToString
