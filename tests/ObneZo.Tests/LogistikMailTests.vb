@@ -279,6 +279,21 @@ Public Class LogistikMailTests
     End Sub
 
     <Fact>
+    Public Sub FreeObject_OnItsTypesMap_ItsGeometryDeleted_AnotherTypesObjectWithTheSameIdKeepsItsOwn()
+        HochstandType()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (GEO) VALUES ('SRID=4326;POINT (7.85 47.99)'), ('SRID=4326;POINT (7.86 47.98)')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_GTO_KARTE (GTO_ID, GTO_TABLE_NAME, TYP, ID_GEO_POSITION) VALUES (1, N'GTO_HOCHSTAND', N'POINT', 1), (1, N'GTO_KANZEL', N'POINT', 2)")
+        InDialog(Of CalneRio.F_A_GTO_Map)(Sub(f)
+                                             ImportJobsTests.FocusNode(f, "FREIOBJEKTE_GTO_HOCHSTAND")
+                                             LogistikJobsTests.Click(f, "bbiMap")
+                                         End Sub,
+                                         Sub(m) LogistikJobsTests.Click(m, "bbiFlaecheDel"))
+        Assert.Equal("GTO_KANZEL|2", String.Join("|", DorlaVex.C_Data.Table("SELECT K.GTO_TABLE_NAME, P.ID FROM GEO_GTO_KARTE K JOIN GEO_POSITION P ON P.ID = K.ID_GEO_POSITION").Rows.Cast(Of DataRow).Single().ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub FreeObjectType_TableRenamed_ItsObjectsListedUnderTheNewName()
         HochstandType()
         InDialog(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub(f) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "OBJEKTTYPEN", 1, False),
