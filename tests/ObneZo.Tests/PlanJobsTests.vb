@@ -508,8 +508,8 @@ Public Class PlanJobsTests
 
     ''' <summary>The object types node's Neu (017 F_A_GEO_TYP_OBJECT with id 0): a type "Hochstand" (its table GTO_HOCHSTAND made)
     ''' with one field of its own, a number (a column added; its data type INT, the first, picked with Ctrl in the type field, or
-    ''' pTyped typed there).</summary>
-    Private Sub NewObjectType(Optional pTyped As String = Nothing)
+    ''' pTyped typed there; pRemark its remark).</summary>
+    Private Sub NewObjectType(Optional pTyped As String = Nothing, Optional pRemark As String = Nothing)
         Dim pick = GridHelpFirstRowPicker()
         pick.Start()
         InForm(Of CalneRio.F_A_GEO_TYP_OBJECT)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "OBJEKTTYPEN", 0),
@@ -522,6 +522,7 @@ Public Class PlanJobsTests
                                                    Click(f, "bbiNeu")
                                                    M(f, "uctFieldNameLogic").Value = "Hoehe"
                                                    M(f, "uctFieldNamePhysical").Value = "HOEHE"
+                                                   If pRemark IsNot Nothing Then M(f, "ucrBemerkungField").Value = pRemark
                                                    If pTyped Is Nothing Then
                                                        GetType(CalneRio.F_A_GEO_TYP_OBJECT).GetMethod("uctDataType_ValuePressCtrl", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
                                                        Assert.Equal("INT", M(f, "uctDataType").Value)
@@ -581,6 +582,12 @@ Public Class PlanJobsTests
         NewObjectType("INTT")
         Assert.Contains("FE-GO-05", Messages())
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM GEO_TYP_OBJECT_FIELD WHERE FIELD_NAME_PHYSICAL = N'HOEHE'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub F_A_GEO_TYP_OBJECT_AFieldsRemarkWithAnApostrophe_IsStoredAsTyped()
+        NewObjectType(pRemark:="Am Weg zu Meier's Wiese")
+        Assert.Equal("Am Weg zu Meier's Wiese", DorlaVex.C_Data.Table("SELECT BEMERKUNG FROM GEO_TYP_OBJECT_FIELD WHERE FIELD_NAME_PHYSICAL = N'HOEHE'").Rows(0)(0).ToString)
     End Sub
 
     <Fact>
