@@ -353,11 +353,9 @@ Partial Public Class F_A_TSP_JALVEVIA_HA_HS_ME
             End If
         Next
 
-        ' Uniqueness is checked only for combinations already stored in TSP_IMP_JALVEVIA_HA_HS_ME.
-        ' ISNULL turns a NULL code into '' so it compares equal to an empty grid cell. If the
-        ' table is empty, the duplicate check is skipped entirely.
-        Dim dtDbHaHsMe = DorlaVex.C_Data.Table("SELECT ISNULL(HA,'') HA, ISNULL(HS,'') HS, ISNULL(ME,'') ME, ISNULL(GKL,'') GKL FROM TSP_IMP_JALVEVIA_HA_HS_ME ")
-        If dtDbHaHsMe.Rows.Count <> 0 Then
+        ' Uniqueness is checked among the grid rows, which the save writes as the whole table, so
+        ' it needs at least two rows.
+        If gv.DataRowCount > 1 Then
 
             Dim lstSubSelects As List(Of String)
             lstSubSelects = New List(Of String)
@@ -381,15 +379,15 @@ Partial Public Class F_A_TSP_JALVEVIA_HA_HS_ME
                 Dim dtFrontendHaHsMe As DataTable
                 dtFrontendHaHsMe = DorlaVex.C_Data.Table(String.Join(" UNION ALL ", lstSubSelects.ToList()))
 
-                For rowIndex As Integer = 0 To dtDbHaHsMe.Rows.Count - 1
-                    Dim strHa = dtDbHaHsMe.Rows(rowIndex).Item("HA").ToString
-                    Dim strHs = dtDbHaHsMe.Rows(rowIndex).Item("HS").ToString
-                    Dim strGkl = dtDbHaHsMe.Rows(rowIndex).Item("GKL").ToString
-                    Dim strMe = dtDbHaHsMe.Rows(rowIndex).Item("ME").ToString
+                For rowIndex As Integer = 0 To dtFrontendHaHsMe.Rows.Count - 1
+                    Dim strHa = dtFrontendHaHsMe.Rows(rowIndex).Item("HA").ToString
+                    Dim strHs = dtFrontendHaHsMe.Rows(rowIndex).Item("HS").ToString
+                    Dim strGkl = dtFrontendHaHsMe.Rows(rowIndex).Item("GKL").ToString
+                    Dim strMe = dtFrontendHaHsMe.Rows(rowIndex).Item("ME").ToString
 
-                    ' A stored combination that matches more than one grid row is a duplicate. For
-                    ' example, if the stored row [X,,,M] appears in two grid rows, the count is 2
-                    ' and saving stops at the first such combination.
+                    ' A combination that matches more than one grid row is a duplicate. For
+                    ' example, if [X,,,M] appears in two grid rows, the count is 2 and saving
+                    ' stops at the first such combination.
                     If dtFrontendHaHsMe.AsEnumerable() _
                               .Select(Function(r)
                                           Return r
