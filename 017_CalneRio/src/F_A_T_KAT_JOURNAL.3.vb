@@ -173,7 +173,7 @@ Partial Public Class F_A_T_KAT_JOURNAL
 
         If UniqueKurz() Then
             C_MssgBox.Meldung("FE-GL-05", ucMssgBoxTyp.OK, "", "")
-            Me.ucnNummer.Focus()
+            Me.uctKurz.Focus()
             Exit Sub
         End If
 
