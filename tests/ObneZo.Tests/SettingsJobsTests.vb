@@ -539,6 +539,22 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub MasterTable_WoodSort_NewOneSaved_TakesNotTheFlagOfTheFocusedOne()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZSORTE (NUMMER, KURZ, LANG, NH_HOLZ) VALUES (N'1', N'L', N'Langholz', 1)")
+        Dim failure = OnForm(Of CalneRio.F_A_T_HOLZSORTE)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "T_HOLZSORTE", False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiNeu").PerformClick() ' on the focused sort that holds the flag
+                Field(Of Object)(f, "uctNummer").Value = "2"
+                Field(Of Object)(f, "uctKurz").Value = "IS"
+                Field(Of Object)(f, "uctLang").Value = "Industrieholz"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal({"L True", "IS False"}, DorlaVex.C_Data.Table("SELECT KURZ, NH_HOLZ FROM T_HOLZSORTE ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CBool(r(1))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub MasterTable_Unit_NewOneSavedFromItsNode_WithItsUser()
         ' The units' form opened from its node; a unit added with Neu and saved.
         Dim shown As String = ""
