@@ -555,6 +555,17 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub MasterTable_Deduction_OneWithoutAType_Opens()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ABSCHLAG (NUMMER, KURZ, LANG, MWST_WIE_HOLZ, SKONTO, WHEN_0_UNTERDRUCK, ERLOESRELEVANT) VALUES (N'1', N'FR', N'Fracht', 0, 0, 0, 0)")
+        Dim shown As String = ""
+        Dim failure = OnForm(Of CalneRio.F_A_T_ABSCHLAG)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "T_ABSCHLAG", False),
+            Sub(f) shown = Field(Of Object)(f, "uctKurz").Value.ToString)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal("FR", shown)
+    End Sub
+
+    <Fact>
     Public Sub MasterTable_Unit_NewOneSavedFromItsNode_WithItsUser()
         ' The units' form opened from its node; a unit added with Neu and saved.
         Dim shown As String = ""
