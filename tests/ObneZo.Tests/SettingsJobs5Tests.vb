@@ -187,6 +187,39 @@ Public Class SettingsJobs5Tests
     End Sub
 
     <Fact>
+    Public Sub SpecialTable_TransportNamesSavedFromItsNode_ANameTwiceRefused()
+        Dim refused As String = ""
+        Dim failure As New List(Of Exception)
+        Dim failures = InMainWindow(Function(f)
+                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
+                                            Sub(d)
+                                                AdrJobs3Tests.Field(Of DevExpress.XtraTab.XtraTabControl)(d, "xtcJALVEVIA").SelectedTabPage = AdrJobs3Tests.Field(Of DevExpress.XtraTab.XtraTabPage)(d, "xtpTM")
+                                                AdrJobs3Tests.Click(d, "bbiBearbeiten")
+                                                Dim dt = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcTransportmittel").DataSource, DataTable)
+                                                For Each id In {1, 2}
+                                                    Dim row = dt.NewRow()
+                                                    row("TRANSPORTMITTEL") = "LKW" : row("ID_T_TRANSPORTMITTEL") = id
+                                                    dt.Rows.Add(row)
+                                                Next
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern") ' the same name twice, none stored yet: refused
+                                                refused = Messages()
+                                                dt.Rows(1)("TRANSPORTMITTEL") = "Zug"
+                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                            End Sub, failure)
+                                        Try
+                                            Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "SP_TABELLE", 15, False) ' the import codes' row, as in the case above
+                                        Finally
+                                            tm.Dispose()
+                                        End Try
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Empty(failure)
+        Assert.Contains("eindeutig", refused)
+        Assert.Equal("LKW|Zug", String.Join("|", DorlaVex.C_Data.Table("SELECT TRANSPORTMITTEL FROM TSP_IMP_JALVEVIA_TRANSPORTMITTEL ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub District_SavedFromItsNode_ATakenOneRefused()
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the form's map
         Dim refused As String = ""
