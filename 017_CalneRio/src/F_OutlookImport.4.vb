@@ -221,7 +221,7 @@ Partial Public Class F_OutlookImport
 
         oParam(0) = ParBindInt32("ID_ADR", ID)
         oParam(1) = ParBindDate("TIME_FROM", ((DateTime.Now)))
-        oParam(2) = ParBindNVarCh("BETREFF", 100, If(dr("SUBJECT").ToString = "", Nothing, Replace(dr("SUBJECT").ToString, "'", "''")))
+        oParam(2) = ParBindNVarCh("BETREFF", 100, If(dr("SUBJECT").ToString = "", Nothing, dr("SUBJECT").ToString))
         oParam(3) = ParBindInt32("ID_USERS", ID_User)
         oParam(4) = ParBindInt32("ID_USERS_ANDERUNG", ID_User)
         oParam(5) = ParBindDate("DATUM", ((DateTime.Now)))
