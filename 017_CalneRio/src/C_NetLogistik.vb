@@ -638,7 +638,6 @@ Public Class C_NetLogistik
             ds_err = ConvertArrayOfXElementToDataSet(Client.Tabellen(
                                             New WfpNetServiceWCF.TabellenRequest(UserName, UserPsw, "", "ID_WEBFIRMA", WEBFIRMA_ID, "",
                                                 ConvertDataSetToArrayOfXElement(ds_update))).TabellenResult)
-            CloseClient(Client)
 
             ValvaLia.WaitCursor.Close()
             If ds_err.Tables("ERRORS").Rows.Count = 0 Then
@@ -652,8 +651,9 @@ Public Class C_NetLogistik
         Catch ex As Exception
             ValvaLia.WaitCursor.Close()
             C_MssgBox.Meldung("FE-WS-07{" & ex.ToString & "}", ucMssgBoxTyp.Fehler) '"Fertigmeldungsfehler: " & ex.ToString)
-            CloseClient(Client)
             Return False
+        Finally
+            CloseClient(Client)
         End Try
         Return True
     End Function
@@ -980,12 +980,12 @@ Public Class C_NetLogistik
         Try
             Client = GetNLService()
             ds_Ret = ConvertArrayOfXElementToDataSet(Client.SelectSQL(New WfpNetServiceWCF.SelectSQLRequest(strSQL, "sens")).SelectSQLResult)
-            CloseClient(Client)
         Catch ex As Exception
-            CloseClient(Client)
             SplashScreenManager.CloseForm(False)
             C_MssgBox.ucMssgBox("WfpNetServiceWcf Verbingung-Fehler: " & ex.Message, ucMssgBoxTyp.Fehler)
             Return Nothing
+        Finally
+            CloseClient(Client)
         End Try
         SplashScreenManager.CloseForm(False)
         If ds_Ret IsNot Nothing AndAlso ds_Ret.Tables.Count > 0 Then
