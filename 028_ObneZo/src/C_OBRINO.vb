@@ -877,7 +877,7 @@ Public Class C_OBRINO
             Case "POLYGON"
 
                 'Schließen des Polygons wenn der letze point nicht gleich dem ersten ist
-                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude Then
+                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude OrElse lPoints(0).Longtitude <> lPoints(lPoints.Count - 1).Longtitude Then
                     listNewPoints.Add(New GalleZa.GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
                 End If
 
@@ -889,12 +889,12 @@ Public Class C_OBRINO
                 If IDGeoPos = 0 Then
                     IDGeoPos = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) " & _
                                             " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoSQL & ")  " & _
-                                            "SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                                            "SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
                     C_Data.Table(" INSERT INTO " & strNameTable & "   " & _
                                       "(" & strNameIdKopf & ",ID_GEO_POSITION,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG ,TYP ,BESCHREIBUNG, TOOLTIP ) " & _
                                       " VALUES ( " & Id_Kopf & "," & IDGeoPos & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE(),'POLYGON'," & String.Format("{0},{1}", strName.ToSQL, strTooltip.ToSQL) & ")    " & _
-                                      "SELECT IDENT_CURRENT('" & strNameTable & "')  ").Rows(0)(0).ToString
+                                      "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
                 Else
                     C_Data.ExecuteSQL("UPDATE GEO_POSITION SET DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG=  " & C_SharedData.ID_User & " , GEO = " & strGeoSQL & " WHERE ID=" & IDGeoPos)
@@ -911,12 +911,12 @@ Public Class C_OBRINO
                 If IDGeoPos = 0 Then
                     IDGeoPos = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) " & _
                                             " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoSQL & ")  " & _
-                                            "SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                                            "SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
                     C_Data.Table(" INSERT INTO " & strNameTable & "   " & _
                                       "(" & strNameIdKopf & ",ID_GEO_POSITION,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG ,TYP, BESCHREIBUNG,TOOLTIP ) " & _
                                       " VALUES ( " & Id_Kopf & "," & IDGeoPos & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE(),'LINESTRING'," & String.Format("{0},{1}", strName.ToSQL, strTooltip.ToSQL) & ")    " & _
-                                      "SELECT IDENT_CURRENT('" & strNameTable & "')  ").Rows(0)(0).ToString
+                                      "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
                 Else
                     C_Data.ExecuteSQL("UPDATE GEO_POSITION SET DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG=  " & C_SharedData.ID_User & " , GEO = " & strGeoSQL & " WHERE ID=" & IDGeoPos)
@@ -949,13 +949,13 @@ Public Class C_OBRINO
                     If IDGeoPos = 0 Then
                         IDGeoPos = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) " & _
                                             " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoSQL & ")  " & _
-                                            "SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                                            "SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
                         Dim IDNew = C_Data.Table(" INSERT INTO " & strNameTable & "   " & _
                                                "(" & strNameIdKopf & ",ID_GEO_POSITION,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG ,TYP, BESCHREIBUNG, TOOLTIP ) " & _
                                                " VALUES ( " & Id_Kopf & "," & IDGeoPos & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE(),'" & strGeoPoiType & "'," & _
                                                 String.Format("{0},{1}", strName.ToSQL, strTooltip.ToSQL) & ")    " & _
-                                               "SELECT IDENT_CURRENT('" & strNameTable & "')  ").Rows(0)(0).ToString
+                                               "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
 
                         If geoTyp = "SYMBOL" Then
@@ -1108,13 +1108,13 @@ Public Class C_OBRINO
         listPointDescript.Add(drData("DESCRIPT").ToString)
         strTooltip = String.Join(strSep, listPointDescript.Where(Function(s) Not String.IsNullOrEmpty(s)))
 
-        Dim intIDGeo_Position = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoSQL & ")  SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+        Dim intIDGeo_Position = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoSQL & ")  SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
         Dim res As Integer = C_Data.Table(" INSERT INTO " & strNameTable & " " & _
                                           "(" & strNameIdKopf & ",ID_GEO_POSITION,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG ,TYP, BESCHREIBUNG )  VALUES ( " & _
                                           IdKopf & "," & intIDGeo_Position & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE(),'" & _
                                           strGeoTyp & "'," & If(strTooltip = "", "NULL", "'" & Replace(strTooltip, "'", "''") & "'") & ")    " & _
-                                          "SELECT IDENT_CURRENT('" & strNameTable & "')  ").Rows(0)(0).ToString
+                                          "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
         Return res
 
@@ -1274,12 +1274,12 @@ Public Class C_OBRINO
 
         Dim newIDPosition As Integer = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO)  " &
                                                      "VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strSQLGeo & ")  " &
-                                                     "SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                                                     "SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
         Dim pID_TablePos As Integer = C_Data.Table(" INSERT INTO  " & strNameTable & " (" & strNameIdKopf & ",ID_GEO_POSITION,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG ,TYP, BESCHREIBUNG ) " &
                                                    " VALUES ( " & IdKopf & "," & newIDPosition & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE(),'" & strGeoTyp & "'," &
                                                    If(strDescript = "", "NULL", "'" & Replace(strDescript, "'", "''") & "'") & ")    " &
-                                                   "SELECT IDENT_CURRENT('" & strNameTable & "')  ").Rows(0)(0).ToString
+                                                   "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
         Return pID_TablePos
 
