@@ -233,9 +233,9 @@ Partial Public Class F_Auftrag
             Dim GeoTooltip As String = ""
             Select Case geoTyp
                 Case "POLYGON"
-                    ' The ring is closed by repeating the first point when the last point's
-                    ' latitude differs. Only latitude is compared.
-                    If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude Then GeoP.Add(New GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
+                    ' The ring is closed by repeating the first point when the last point
+                    ' differs from it.
+                    If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude OrElse lPoints(0).Longtitude <> lPoints(lPoints.Count - 1).Longtitude Then GeoP.Add(New GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
                     Dim GeoString As String = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID")).GetSQL_Geometry_Polygon(GeoP)
                     ' A polygon or a line is stored as one geometry, so its name and tooltip come
                     ' from the first point only.
