@@ -28,7 +28,7 @@ Partial Public Class F_Auftrag
                     ID = C_Data.Table(
                         " INSERT INTO AUFTRAG_GEO   (ID_AUFTRAG_KOPF, TYP,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG) " &
                         String.Format(" VALUES ({0},{1}, {2}, {3}, GETDATE() ,GETDATE() ) ", IdAuftragKopf, TYP.ToSQL(), C_SharedData.ID_User, C_SharedData.ID_User) &
-                      "  SELECT IDENT_CURRENT('AUFTRAG_GEO')  ").Rows(0)(0).ToString
+                      "  SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
                 Else
                     Dim dt As DataTable = C_Data.Table(" select ID from AUFTRAG_GEO where ID_GEO_POSITION =0" & IdGeoPosition)
                     If dt.Rows.Count > 0 Then
