@@ -217,11 +217,11 @@ Partial Class F_Auftrag
                 ' longitude.
                 Dim sqlPointWkt As String = (New C_GeoData(C_AppSettings.GetAppSettings(Of Integer)("STANDART_SRID"))).GetSQL_Geometry_Point(New GeoPoint(CStr(coordinate.Latitude), CStr(coordinate.Longitude)))
                 If cWgsId = "" Then
-                    ' The new point is linked through IDENT_CURRENT, which returns the last
-                    ' identity value created for GEO_POSITION.
+                    ' The new point is linked through SCOPE_IDENTITY, which returns the
+                    ' identity value this insert created for GEO_POSITION.
                     C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                                       " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sqlPointWkt & ") " &
-                                      "UPDATE AUFTRAG_KOPF Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdAuftragKopf)
+                                      "UPDATE AUFTRAG_KOPF Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & IdAuftragKopf)
                 Else
                     C_Data.ExecuteSQL("UPDATE GEO_POSITION Set " &
                                       " ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " , " &
