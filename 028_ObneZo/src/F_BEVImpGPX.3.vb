@@ -231,7 +231,7 @@ Partial Public Class F_BEVImpGPX
             ' as the new position ID.
             Dim GEO_POSITION_ID As Integer = Table(
                       "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
-                      " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & SQL_Geo_Point & ") Select IDENT_CURRENT('GEO_POSITION')").Rows(0).Item(0)
+                      " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & SQL_Geo_Point & ") Select SCOPE_IDENTITY()").Rows(0).Item(0)
 
 
             ' ID_KOPF is appended after a literal 0, so an ID of 42 gives "WHERE ID =042", which
