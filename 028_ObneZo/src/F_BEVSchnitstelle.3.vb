@@ -400,7 +400,7 @@ Partial Public Class F_BEVSchnitstelle
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " _
                                & " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " _
                                & strGeofld & ")" _
-                               & " UPDATE BEV_ABFRAGEN_KOPF SET ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " _
+                               & " UPDATE BEV_ABFRAGEN_KOPF SET ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " _
                                & intAbfrage)
             End If
         Else
