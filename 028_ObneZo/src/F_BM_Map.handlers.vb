@@ -224,7 +224,7 @@ Partial Public Class F_BM_Map
 
         For i As Integer = 0 To lGeo.Count - 1
             C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) VALUES (@ID_USERS, @ID_USERS, GETDATE(), GETDATE(), " & lGeo(i) & ") " &
-                              "INSERT INTO " & strLink & ", ID_GEO_POSITION, INFO, TYP) VALUES (@ID, (SELECT IDENT_CURRENT('GEO_POSITION')), @INFO, @TYP)",
+                              "INSERT INTO " & strLink & ", ID_GEO_POSITION, INFO, TYP) VALUES (@ID, (SELECT SCOPE_IDENTITY()), @INFO, @TYP)",
                               C_Data.ParBindInt32("@ID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("@ID", IdTable),
                               C_Data.ParBindNVarCh("@INFO", 255, lInfo(i)), C_Data.ParBindNVarCh("@TYP", 50, strTyp))
         Next
@@ -311,7 +311,7 @@ Partial Public Class F_BM_Map
                                       C_Data.ParBindInt32("@ID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("@ID_GEO", dt.Rows(0)(0)))
                 Else
                     C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) VALUES (@ID_USERS, @ID_USERS, GETDATE(), GETDATE(), " & strGeo & ") " &
-                                      "UPDATE POLTER SET ID_GEO_POSITION_TOOLTIP = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = @ID",
+                                      "UPDATE POLTER SET ID_GEO_POSITION_TOOLTIP = (SELECT SCOPE_IDENTITY()) WHERE ID = @ID",
                                       C_Data.ParBindInt32("@ID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("@ID", IdPolter))
                 End If
                 bolChange = True
