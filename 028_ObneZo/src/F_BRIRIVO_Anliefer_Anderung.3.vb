@@ -171,7 +171,7 @@ Partial Public Class F_BRIRIVO_Anliefer_Anderung
                 For liIndex As Integer = 0 To lod.Rows.Count - 1
                     lsSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) " &
                            " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE() , GETDATE() , " & loGeoData.GetSQL_Geometry_Point(New GalleZa.GeoPoint(loCoordWGS84.Latitude, loCoordWGS84.Longitude)) & ") " &
-                           " UPDATE ANLIEFERBESTAETIGUNG SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & lod.Rows(liIndex)("ID")
+                           " UPDATE ANLIEFERBESTAETIGUNG SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & lod.Rows(liIndex)("ID")
                     GenUpdSQL.Add(ControlChars.NewLine & lsSQL)
                 Next
 
