@@ -173,7 +173,7 @@ Partial Public Class F_BRIRIVO_BM_Anderung
                             "GETDATE() , " &
                             "GETDATE() , " &
                             Geo.GetSQL_Geometry_Point(New GalleZa.GeoPoint(AktCoord.Latitude, AktCoord.Longitude)) & ")" &
-                            "  UPDATE BEREITSMELDUNG SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & dt1.Rows(i).Item("ID")
+                            "  UPDATE BEREITSMELDUNG SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & dt1.Rows(i).Item("ID")
 
                     res.Add(vbCrLf & sql)
 
