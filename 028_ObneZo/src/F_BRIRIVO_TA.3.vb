@@ -280,7 +280,7 @@ Partial Class F_BRIRIVO_TA
                            & IIf(ucdDatum.Value = "", "NULL", TransDate_toSQL(ucdDatum.Value)) & ")"
                     ' The INSERT and the identity query run in one batch, and the first cell holds
                     ' the new ID.
-                    idBilder = C_Data.Table(strSql & " SELECT IDENT_CURRENT('TRANSPORTAUFTRAG_BILDER')").Rows(0).Item(0)
+                    idBilder = C_Data.Table(strSql & " SELECT SCOPE_IDENTITY()").Rows(0).Item(0)
                 Else
                     idBilder = gvBilder.GetDataRow(gvBilder.FocusedRowHandle).Item("ID").ToString
                 End If
