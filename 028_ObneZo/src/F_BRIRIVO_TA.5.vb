@@ -207,7 +207,7 @@ Partial Public Class F_BRIRIVO_TA
             ' ToString, which selects the insert branch below.
             Dim routeID As String = C_Data.Table("SELECT ID_GEO_POSITION_ROUTE FROM TRANSPORTAUFTRAG WHERE ID=0" & IdTranspAuftrag).Rows(0)(0).ToString
             If routeID = "" Then
-                ' Insert and link run as one batch. IDENT_CURRENT('GEO_POSITION') supplies the new
+                ' Insert and link run as one batch. SCOPE_IDENTITY() supplies the new
                 ' row's ID, so ID_GEO_POSITION_ROUTE points at the geometry just written.
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (" &
                                    "ID_USERS_ANDERUNG," &
@@ -218,7 +218,7 @@ Partial Public Class F_BRIRIVO_TA
                                    "VALUES (" &
                                    C_SharedData.ID_User & "," & C_SharedData.ID_User & "," &
                                    "GETDATE() , GETDATE() , " & (geoData.GetSQL_Geometry_Line(geoPoints)) & ") " &
-                                   "UPDATE TRANSPORTAUFTRAG Set ID_GEO_POSITION_ROUTE = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdTranspAuftrag)
+                                   "UPDATE TRANSPORTAUFTRAG Set ID_GEO_POSITION_ROUTE = (Select SCOPE_IDENTITY()) WHERE ID = " & IdTranspAuftrag)
             Else
                 C_Data.ExecuteSQL("UPDATE GEO_POSITION Set  " &
                                    "ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " ,  " &
