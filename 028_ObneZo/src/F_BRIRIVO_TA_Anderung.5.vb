@@ -106,7 +106,7 @@ Partial Public Class F_BRIRIVO_TA_Anderung
                 For li = 0 To ltblTA.Rows.Count - 1
                     lstrTmp = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) " &
                               " VALUES(" & ID_User & "," & ID_User & ", GETDATE() , GETDATE() , " & lobjGeoData.GetSQL_Geometry_Point(New GeoPoint(lobjCoord.Latitude, lobjCoord.Longitude)) & ") " &
-                              " UPDATE TRANSPORTAUFTRAG SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ltblTA.Rows(li)("ID")
+                              " UPDATE TRANSPORTAUFTRAG SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & ltblTA.Rows(li)("ID")
                     larlSql.Add(vbCrLf & lstrTmp)
                 Next
                 ltblTA = Nothing
