@@ -517,7 +517,7 @@ Partial Public Class F_HAB_Anderung
                     For i = 0 To .Rows.Count - 1
                         ' The insert and the link to the new identity are sent as one statement
                         ' text per stack.
-                        sql = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE() , GETDATE() , " & tmpGeoPosition.GetSQL_Geometry_Point(New GalleZa.GeoPoint(CStr(tmpGeoEdit.Latitude), CStr(tmpGeoEdit.Longitude))) & ")  UPDATE POLTER Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & .Rows(i)("ID")
+                        sql = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO)  VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE() , GETDATE() , " & tmpGeoPosition.GetSQL_Geometry_Point(New GalleZa.GeoPoint(CStr(tmpGeoEdit.Latitude), CStr(tmpGeoEdit.Longitude))) & ")  UPDATE POLTER Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & .Rows(i)("ID")
                         GenUpdSQL.Add(vbCrLf & sql)
                     Next
                 End With
