@@ -103,7 +103,7 @@ Partial Public Class C_Rech
                                                 End If
                                             Next
                                             For rowIndex As Integer = 0 To tabl.Rows.Count - 1
-                                                Dim NewIDHolzAbschlagKopf As Integer = C_Data.Table("INSERT INTO RECH_HOLZ_ABSCHLAG_KOPF (" & colList & ") SELECT " & colList & " FROM #ZALST1 WHERE ID = " & tabl.Rows(rowIndex).Item("ID") & "  SELECT IDENT_CURRENT('RECH_HOLZ_ABSCHLAG_KOPF')").Rows(0)(0)
+                                                Dim NewIDHolzAbschlagKopf As Integer = C_Data.Table("INSERT INTO RECH_HOLZ_ABSCHLAG_KOPF (" & colList & ") SELECT " & colList & " FROM #ZALST1 WHERE ID = " & tabl.Rows(rowIndex).Item("ID") & "  SELECT SCOPE_IDENTITY()").Rows(0)(0)
                                                 C_Data.ExecuteSQL("UPDATE #ZALST2 SET ID_RECH_HOLZ_ABSCHLAG_KOPF = " & NewIDHolzAbschlagKopf & " WHERE ID_RECH_HOLZ_ABSCHLAG_KOPF = " & tabl.Rows(rowIndex).Item("ID"))
                                             Next
                                             tabl = Nothing
@@ -116,7 +116,7 @@ Partial Public Class C_Rech
                                                 End If
                                             Next
                                             For rowIndex As Integer = 0 To tbl2.Rows.Count - 1
-                                                Dim NewIDHolzAbschlag As Integer = C_Data.Table("INSERT INTO RECH_HOLZ_ABSCHLAG (" & colList & ") SELECT " & colList & " FROM #ZALST2 WHERE ID = " & tbl2.Rows(rowIndex).Item("ID") & " SELECT IDENT_CURRENT('RECH_HOLZ_ABSCHLAG')").Rows(0)(0)
+                                                Dim NewIDHolzAbschlag As Integer = C_Data.Table("INSERT INTO RECH_HOLZ_ABSCHLAG (" & colList & ") SELECT " & colList & " FROM #ZALST2 WHERE ID = " & tbl2.Rows(rowIndex).Item("ID") & " SELECT SCOPE_IDENTITY()").Rows(0)(0)
                                                 C_Data.ExecuteSQL("UPDATE #ZALST4 SET ID_RECH_HOLZ_ABSCHLAG = " & NewIDHolzAbschlag & " WHERE ID_RECH_HOLZ_ABSCHLAG = " & tbl2.Rows(rowIndex).Item("ID"))
                                             Next
                                             tbl2 = Nothing
