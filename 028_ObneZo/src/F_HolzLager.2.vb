@@ -343,12 +343,12 @@ Partial Public Class F_HolzLager
                     strGeo = ObjGeoData.GetSQL_Geometry_Point(New GeoPoint(CStr(aGeoPoint.Latitude), CStr(aGeoPoint.Longitude)))
                     If result = "" Then
                         ' The new GEO_POSITION row is inserted and linked to HOLZLAGER via
-                        ' IDENT_CURRENT('GEO_POSITION') in one batch. This path runs only when the
+                        ' SCOPE_IDENTITY() in one batch. This path runs only when the
                         ' location has no position yet.
                         ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG " & _
                            ",GEO) " & _
                            " VALUES (" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & strGeo & ")" & _
-                           " UPDATE HOLZLAGER Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION'))" & _
+                           " UPDATE HOLZLAGER Set ID_GEO_POSITION = (Select SCOPE_IDENTITY())" & _
                            " WHERE ID = " & Id_HolzLager)
                     Else
                         ExecuteSQL("UPDATE GEO_POSITION Set " & _
