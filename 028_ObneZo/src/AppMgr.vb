@@ -464,15 +464,13 @@ Friend Class AppMgr
                 Call C_Data.Rollback()
             End If
 
-            Call C_Data.ExecuteSQL("INSERT INTO LOG_APP (ID_USERS, ID_ACL, APP_VERSION, DB_NAME, ERROR_KURZ, ERROR_LANG) " _
+            NewIDLogApp = C_Data.Table("INSERT INTO LOG_APP (ID_USERS, ID_ACL, APP_VERSION, DB_NAME, ERROR_KURZ, ERROR_LANG) " _
                                      & "VALUES (" & IIf(C_SharedData.ID_User = 0, "NULL", C_SharedData.ID_User) & "," _
                                      & IIf(C_SharedData.ID_ACL = 0, "NULL", C_SharedData.ID_ACL) & "," _
                                      & "'" & Replace(Left(System.Reflection.Assembly.GetExecutingAssembly().GetName.Version.ToString, 15), "'", "''") & "'," _
                                      & "'" & Replace(Left(DbInfo, 200), "'", "''") & "'," _
                                      & "'" & Replace(Left(e.Exception.Message, 1000), "'", "''") & "'," _
-                                     & "'" & Replace(e.Exception.ToString, "'", "''") & "')")
-
-            NewIDLogApp = C_Data.Table(" SELECT IDENT_CURRENT('LOG_APP')").Rows(0)(0).ToString
+                                     & "'" & Replace(e.Exception.ToString, "'", "''") & "') SELECT SCOPE_IDENTITY()").Rows(0)(0).ToString
 
             Dim exceptionMessage As String = "Fehler Nr.: " & c_format.to_string(NewIDLogApp, "000000") & vbCrLf &
          vbCrLf & "Unbehandelte Ausnahme in der Anwendung. Die Anwendung kann nicht fortsetzen.$" & vbCrLf & vbCrLf & "Fehlerbeschreibung: " & vbCrLf & e.Exception.Message & vbCrLf
