@@ -36,7 +36,7 @@ Partial Public Class F_MenuNBG
                 ' Apostrophes are doubled so the name stays inside its SQL literal. A decimal
                 ' comma becomes a dot so the licence count reads as a number. The identity
                 ' returned by the same batch identifies the row for the following update.
-                strSQL = "INSERT INTO CUSTOM_MENU (NODE_TAG,GROUP_TAG,TEXT,LIZENZ_ANZAHL) VALUES (NULL,'" & strGroupTag & "','" & Replace(uctName.Value, "'", "''") & "'," & If(ucnLizenzAnzahl.Value = "", "NULL", ucnLizenzAnzahl.Value.Replace(",", ".")) & ")    SELECT IDENT_CURRENT('CUSTOM_MENU')"
+                strSQL = "INSERT INTO CUSTOM_MENU (NODE_TAG,GROUP_TAG,TEXT,LIZENZ_ANZAHL) VALUES (NULL,'" & strGroupTag & "','" & Replace(uctName.Value, "'", "''") & "'," & If(ucnLizenzAnzahl.Value = "", "NULL", ucnLizenzAnzahl.Value.Replace(",", ".")) & ")    SELECT SCOPE_IDENTITY()"
                 intIdent = Table(strSQL).Rows(0)(0)
 
                 ' Only file names are written into the text. The image bytes go in as parameters,
