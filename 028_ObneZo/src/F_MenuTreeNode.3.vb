@@ -157,12 +157,12 @@ Partial Public Class F_MenuTreeNode
             If dtbTmp.Rows.Count > 0 Then ParentID = CType(dtbTmp.Rows(0).Item(0), String)
             dtbTmp = Nothing
             strNodeTag = "CN" & tmpNr & "_" & tlNode.Tag
-            ' The trailing SELECT IDENT_CURRENT returns the identity of the new row. Its ID then
+            ' The trailing SELECT SCOPE_IDENTITY returns the identity of the new row. Its ID then
             ' selects the row for the full UPDATE below.
             InsertNodeTag = Table("INSERT INTO CUSTOM_MENU (NODE_TAG,GROUP_TAG,ID_PARENT,TEXT,COMMAND,COMMAND_PARAM)  VALUES " &
                                "('" & strNodeTag & "','" & strGroupTag & "'," & ParentID & ",'" & Replace(Me.uctName.Value, "'", "''") & "'," &
                                IIf(Me.uctCommand.Value = "", "NULL", "'" & Replace(uctCommand.Value, "'", "''") & "'") & "," & IIf(Me.tbParameter.Text = "", "NULL", "'" & Replace(Me.tbParameter.Text, "'", "''") & "'") & ")" &
-                               "  SELECT IDENT_CURRENT('CUSTOM_MENU') ").Rows(0)(0)
+                               "  SELECT SCOPE_IDENTITY() ").Rows(0)(0)
             AddRights(strNodeTag)
             ' After the first save, the entry counts as existing, so a later save updates the same
             ' row instead of inserting again.
@@ -180,7 +180,7 @@ Partial Public Class F_MenuTreeNode
             InsertNodeTag = Table("INSERT INTO CUSTOM_MENU (NODE_TAG,GROUP_TAG,ID_PARENT,TEXT,IS_ROOT,COMMAND,COMMAND_PARAM)  VALUES " &
                "('" & strNodeTag & "','" & strGroupTag & "',NULL,'" & Replace(Me.uctName.Value, "'", "''") & "',1," &
                IIf(Me.uctCommand.Value = "", "NULL", "'" & Replace(uctCommand.Value, "'", "''") & "'") & "," & IIf(Me.tbParameter.Text = "", "NULL", "'" & Replace(Me.tbParameter.Text, "'", "''") & "'") & ")" &
-               "  SELECT IDENT_CURRENT('CUSTOM_MENU') ").Rows(0)(0)
+               "  SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
             AddRights(strNodeTag)
             strAction = "EDIT_NODE"
