@@ -177,13 +177,13 @@ Partial Public Class F_RibbCustAddon
             If gvAddon.FocusedRowHandle >= 0 Then intID = CInt(gvAddon.GetDataRow(gvAddon.FocusedRowHandle)("ID").ToString)
 
             If bbiNeu.Tag = "NEW" Then 'Neuze Datensatz einfügen
-                ' A new entry is inserted with only name and form, and IDENT_CURRENT returns its
+                ' A new entry is inserted with only name and form, and SCOPE_IDENTITY returns its
                 ' identity so the UPDATE below writes every other field in the same way for new
                 ' and existing rows.
                 intID = CInt(C_Data.Table("INSERT INTO CUSTOM_RIBBON_ADDONS (TEXT , ID_CONTROLS )  VALUES" _
                                           & " ('" & Replace(uctName.Value, "'", "''") & "'," & uchForm.ValueID & ")" _
                                           & " " _
-                                          & " SELECT IDENT_CURRENT('CUSTOM_RIBBON_ADDONS') ").Rows(0)(0))
+                                          & " SELECT SCOPE_IDENTITY() ").Rows(0)(0))
             End If
 
             ' The leading zero keeps the clause valid for any ID, so 12 gives "WHERE ID =012",
