@@ -253,11 +253,11 @@ Partial Public Class F_StehProtokol
                     Dim GeoSQL_Geometry As String = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID")).GetSQL_Geometry_Point(New GeoPoint(KoordSql.Latitude, KoordSql.Longitude))
                     If CoordIS = "" Then
 
-                        ' The new point is linked through IDENT_CURRENT('GEO_POSITION') in the
+                        ' The new point is linked through SCOPE_IDENTITY() in the
                         ' same batch as the insert.
                         ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                                         " VALUES (" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & GeoSQL_Geometry & ") " &
-                                        "UPDATE STEH_PROTOKOLL Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & lngID)
+                                        "UPDATE STEH_PROTOKOLL Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & lngID)
                     Else
                         ExecuteSQL("UPDATE GEO_POSITION Set  ID_USERS_ANDERUNG = " & ID_User & " , " &
                                         " DATUM_ANDERUNG = GETDATE() ,   GEO = " & GeoSQL_Geometry & " WHERE ID =" & CoordIS)
