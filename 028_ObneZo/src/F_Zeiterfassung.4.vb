@@ -136,7 +136,7 @@ Partial Public Class F_Zeiterfassung
             ' passed as strings.
             Dim str_geom = New C_GeoData(GetAppSettings(Of Integer)("STANDART_SRID")).GetSQL_Geometry_Point(New GeoPoint(CStr(po_geoCoords.Latitude), CStr(po_geoCoords.Longitude)))
             If str_ID_GEO_POSITION = "" Then
-                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & str_geom & ") " & "UPDATE ZEIT_ERFASSUNG Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & id_ZeitErfassung)
+                C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & str_geom & ") " & "UPDATE ZEIT_ERFASSUNG Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & id_ZeitErfassung)
             Else
                 C_Data.ExecuteSQL("UPDATE GEO_POSITION Set  ID_USERS_ANDERUNG = " & C_SharedData.ID_User & " ,  DATUM_ANDERUNG = GETDATE() ,   GEO = " & str_geom & " WHERE ID =" & str_ID_GEO_POSITION)
             End If
