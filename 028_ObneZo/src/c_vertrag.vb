@@ -531,7 +531,7 @@ WhEnd:
 			Dim StrGetoSql As String = pGeo.GetSQL_Geometry_Point(New GalleZa.GeoPoint(pCoord.Latitude, pCoord.Longitude))
 			DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & " VALUES (" & LanviVo.C_SharedData.ID_User & "," &
 										 LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & StrGetoSql & ") " &
-										 "UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdVertragNew)
+										 "UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select SCOPE_IDENTITY()) WHERE ID = " & IdVertragNew)
 
 
 		Next
@@ -1090,7 +1090,7 @@ WhEnd:
 				If ID_GEO_POSITION_ES = 0 Then
 					DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & " VALUES (" & LanviVo.C_SharedData.ID_User & "," &
 										 LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & StrGetoSql & ") " &
-										 "UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_VertragKopf)
+										 "UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select SCOPE_IDENTITY()) WHERE ID = " & ID_VertragKopf)
 				Else
 					DorlaVex.C_Data.ExecuteSQL("UPDATE GEO_POSITION Set  ID_USERS_ANDERUNG = " & LanviVo.C_SharedData.ID_User & " , " & " DATUM_ANDERUNG = GETDATE() , " & "  GEO = " & StrGetoSql & " WHERE ID =" & ID_GEO_POSITION_ES)
 				End If
