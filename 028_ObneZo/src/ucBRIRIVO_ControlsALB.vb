@@ -398,7 +398,7 @@ Public Class ucBRIRIVO_ControlsALB
                 ' the record had no position yet.
                 DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                         " VALUES (" & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & GeoSqlPoint & ") " &
-                        "UPDATE ANLIEFERBESTAETIGUNG Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_Kopf)
+                        "UPDATE ANLIEFERBESTAETIGUNG Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & ID_Kopf)
             Else
                 DorlaVex.C_Data.ExecuteSQL("UPDATE GEO_POSITION Set  ID_USERS_ANDERUNG = " & LanviVo.C_SharedData.ID_User & " , " &
                            " DATUM_ANDERUNG = GETDATE() , " &
