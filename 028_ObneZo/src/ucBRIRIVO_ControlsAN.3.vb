@@ -101,7 +101,7 @@ Partial Public Class ucBRIRIVO_ControlsAN
             If _ID_GridGeoPoint = "" Then
                 Dim _sqlInsert As String = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                                             " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & _GeoPointSQLGeometry & ") " &
-                                            "UPDATE ANNAHMESCHEIN Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_Kopf
+                                            "UPDATE ANNAHMESCHEIN Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & ID_Kopf
 
                 ExecuteSQL(_sqlInsert)
             Else
