@@ -352,7 +352,7 @@ Public Class ucBRIRIVO_ControlsBM
             If GeoPosition = "" Then
                 DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & _
                       " VALUES (" & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & position & ") " & _
-                   "UPDATE BEREITSMELDUNG Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_BereitsMeldung)
+                   "UPDATE BEREITSMELDUNG Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & ID_BereitsMeldung)
             Else
                 DorlaVex.C_Data.ExecuteSQL("UPDATE GEO_POSITION Set " & _
         " ID_USERS_ANDERUNG = " & LanviVo.C_SharedData.ID_User & _
