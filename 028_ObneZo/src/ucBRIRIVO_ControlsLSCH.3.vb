@@ -418,7 +418,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCH
             If GeoExist = "" Then
 
                 ' The new position row and the note's link to it are written in the same batch.
-                ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & SQLGeo & ") UPDATE LIEFERSCHEIN Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_Kopf)
+                ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & SQLGeo & ") UPDATE LIEFERSCHEIN Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & ID_Kopf)
 
             Else
                 'Geo existiert schon
