@@ -224,12 +224,12 @@ Partial Public Class ucBRIRIVO_ControlsTA
             ' The point is built in the SRID from the STANDART_SRID setting, not in WGS84.
             Dim _geo_point As String = New C_GeoData(C_AppSettings.GetAppSettings(Of Integer)("STANDART_SRID")).GetSQL_Geometry_Point(New GeoPoint(CStr(coord.Latitude), CStr(coord.Longitude)))
             If id_geo = "" Then
-                ' Insert and link run as one batch. The link takes the latest identity value of
-                ' GEO_POSITION.
+                ' Insert and link run as one batch. The link takes the identity value of the
+                ' GEO_POSITION row just inserted.
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                                 " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & _geo_point & ")" &
                                 " UPDATE TRANSPORTAUFTRAG" &
-                                " Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION'))" &
+                                " Set ID_GEO_POSITION = (Select SCOPE_IDENTITY())" &
                                 " WHERE ID = " & ID_TransAuft)
             Else
                 C_Data.ExecuteSQL("UPDATE GEO_POSITION" &
