@@ -387,11 +387,11 @@ Public Class ucControlsPolter
 
             Else
 
-                ' Insert and link run as one batch. IDENT_CURRENT returns the last identity
-                ' generated for GEO_POSITION in any session.
+                ' Insert and link run as one batch. SCOPE_IDENTITY returns the identity
+                ' generated for GEO_POSITION by this insert.
                 sqlGeo = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                         " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & apSettings.GetSQL_Geometry_Point(New GeoPoint(convPoint.Wgs84_Latit, convPoint.Wgs84_Longit)) & ")" &
-                        " UPDATE POLTER SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdItem
+                        " UPDATE POLTER SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & IdItem
 
             End If
 
