@@ -1037,7 +1037,7 @@ Public Class ucGridDCAssitent
 
                     ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) " &
                     " VALUES (" & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sqlGeo & ")" &
-                    " UPDATE ANLIEFERBESTAETIGUNG Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION'))" &
+                    " UPDATE ANLIEFERBESTAETIGUNG Set ID_GEO_POSITION = (Select SCOPE_IDENTITY())" &
                     " WHERE ID = " & ID_NEW)
                 End If
 
