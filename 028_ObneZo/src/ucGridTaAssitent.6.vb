@@ -178,11 +178,11 @@ Partial Public Class ucGridTaAssitent
                     If Not myPoint.IsEmpty Then
 
                         Dim strPoint As String = New C_GeoData(C_AppSettings.GetAppSettings(Of Integer)("STANDART_SRID")).GetSQL_Geometry_Point(New GeoPoint(myPoint.Wgs84_Latit, myPoint.Wgs84_Longit))
-                        ' The insert and the update go out as one batch. IDENT_CURRENT returns the
-                        ' last identity generated for GEO_POSITION in any session.
+                        ' The insert and the update go out as one batch. SCOPE_IDENTITY returns the
+                        ' identity generated for GEO_POSITION by this insert.
                         C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) " &
                             " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strPoint & ") " &
-                            "UPDATE TRANSPORTAUFTRAG Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) " &
+                            "UPDATE TRANSPORTAUFTRAG Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) " &
                             "WHERE ID = " & ID_TRANSPORTAUFTRAG)
                     End If
                 End If
