@@ -426,12 +426,11 @@ Partial Public Class ucHabPolter
                                 " GEO = " & objGeoData.GetSQL_Geometry_Point(New GeoPoint(pWgs84Point.Wgs84_Latit, pWgs84Point.Wgs84_Longit)) & _
                                 " WHERE ID =" & IdGeoPos
             Else
-                ' The insert and the link to the pile go to the server as one batch. IDENT_CURRENT
-                ' returns the last identity generated for GEO_POSITION in any session, not only in
-                ' this batch.
+                ' The insert and the link to the pile go to the server as one batch. SCOPE_IDENTITY
+                ' returns the identity generated for GEO_POSITION by this insert.
                 strUpdate = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & _
                       " VALUES(" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & objGeoData.GetSQL_Geometry_Point(New GeoPoint(pWgs84Point.Wgs84_Latit, pWgs84Point.Wgs84_Longit)) & ")" & _
-                      " UPDATE POLTER SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdPolter
+                      " UPDATE POLTER SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & IdPolter
             End If
             C_Data.ExecuteSQL(strUpdate)
         Else
