@@ -184,7 +184,7 @@ Partial Public Class ucVertragKopf_edit
                 If IdGEOposition = "" Then
                     ' Insert and link run as one batch, so the new position is attached to this
                     ' header right away.
-                    C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES (" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & SQL_GeoCoord & ") UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & Me.IdVertragKopf)
+                    C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  VALUES (" & ID_User & "," & ID_User & ",GETDATE() , GETDATE() , " & SQL_GeoCoord & ") UPDATE VERTRAG_KOPF Set ID_GEO_POSITION_ES = (Select SCOPE_IDENTITY()) WHERE ID = " & Me.IdVertragKopf)
                 Else
                     C_Data.ExecuteSQL("UPDATE GEO_POSITION Set  ID_USERS_ANDERUNG = " & ID_User & " ,  DATUM_ANDERUNG = GETDATE() ,   GEO = " & SQL_GeoCoord & " WHERE ID =" & IdGEOposition)
                 End If
