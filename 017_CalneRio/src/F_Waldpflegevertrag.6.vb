@@ -157,7 +157,7 @@ Partial Public Class F_Waldpflegevertrag
                     ' The inserted appointment's ID is read back as the first column of the
                     ' batch's result, then used for the ACL and user link rows.
                     Sql = Sql & IIf(ReminderInfo = "", "NULL", "'" & Replace(ReminderInfo, "'", "''") & "'") & ",NULL," & ID & " ) " &
-                            " SELECT IDENT_CURRENT('SCH_APPOINTMENTS')  "
+                            " SELECT SCOPE_IDENTITY()  "
                     id_sch = C_Data.Table(Sql).Rows(0)(0)
                     ' The ACL and user link rows are written only when the appointment is first
                     ' created. The update branch leaves them unchanged.
