@@ -181,7 +181,7 @@ Partial Public Class ucAdr1
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                 " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " &
                 cGeodata.GetSQL_Geometry_Point(New GeoPoint(coordOrg.Latitude, coordOrg.Longitude)) &
-                ") UPDATE ADR SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & Me.IdAdr)
+                ") UPDATE ADR SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & Me.IdAdr)
             End If
 
         Else    'id_geo_position ist nicht NULL 
