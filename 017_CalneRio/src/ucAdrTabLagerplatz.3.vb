@@ -125,7 +125,7 @@ Partial Public Class ucAdrTabLagerplatz
                     'Geoposition einfügen
                     _Sql = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
                             " VALUES (" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & sGeoPoint & ")" &
-                            " UPDATE ADR_LAGERPLATZ Set ID_GEO_POSITION = (Select IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & _IdAdrLagerPlatz
+                            " UPDATE ADR_LAGERPLATZ Set ID_GEO_POSITION = (Select SCOPE_IDENTITY()) WHERE ID = " & _IdAdrLagerPlatz
                     C_Data.ExecuteSQL(_Sql)
                 Else
                     'Geoposition haben wir bereits, also updaten
