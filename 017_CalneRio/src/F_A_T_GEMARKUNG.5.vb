@@ -105,7 +105,7 @@ Partial Public Class F_A_T_GEMARKUNG
 
     Dim intID_KOPF_GEO As String = DorlaVex.c_data.Table(" INSERT INTO T_GEMARKUNG_GEO  " _
                                                             & " (ID_T_GEMARKUNG,TYP )  VALUES ( " & strID_GEMARKUNG & " ,'POLYGON' )   " _
-                                                            & " SELECT IDENT_CURRENT('T_GEMARKUNG_GEO')  ").Rows(0)(0).ToString
+                                                            & " SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString
 
     DorlaVex.c_data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG , ID_GEO_POSITION_ORIG ,GEO)  " _
                          & "VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & intID_POS_ORIG & " , " & FromPOLYGON & ")" _
