@@ -284,7 +284,7 @@ Public Class c_geo_typ_object
                                        ' Neu
                                        ID_Return = C_Data.Table(" INSERT INTO GEO_GTO_KARTE   (GTO_ID, GTO_TABLE_NAME, TYP,ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG) " &
                                                             " VALUES ( " & ID_GTO & " , '" & TableName & "' ,'" & TYP & "', " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE()  ) " &
-                                                             "SELECT IDENT_CURRENT('GEO_GTO_KARTE')  ").Rows(0).Item(0).ToString
+                                                             "SELECT SCOPE_IDENTITY()  ").Rows(0).Item(0).ToString
                                        Return ID_Return
                                    End If
 
@@ -329,7 +329,7 @@ Public Class c_geo_typ_object
         Select Case geoTyp
             Case "POLYGON"    ' Poligon
 
-                If lPoints(0).Latitude <> lPoints(lPoints.Count() - 1).Latitude Then
+                If lPoints(0).Latitude <> lPoints(lPoints.Count() - 1).Latitude OrElse lPoints(0).Longtitude <> lPoints(lPoints.Count() - 1).Longtitude Then
                     ' neuen Punkt am Ende einfügen
                     lGeoPoint.Add(New GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
                 End If
@@ -470,13 +470,13 @@ Public Class c_geo_typ_object
         strSQL = "INSERT INTO GEO_POSITION_ORIG " &
                  " ( GEO ,DATUM,DATUM_ANDERUNG,ID_USERS,ID_USERS_ANDERUNG,ID_ACL,DOKUMENT)" &
                  " VALUES ( " & strSQL_Geo & ", GETDATE() , GETDATE() ," & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & C_SharedData.ID_ACL & ",'" & Replace(strFileName, "'", "''") & "') " &
-                 " SELECT IDENT_CURRENT('GEO_POSITION_ORIG') "
+                 " SELECT SCOPE_IDENTITY() "
         Dim ID_GEO_POSITION_ORIG As Integer = C_Data.Table(strSQL).Rows(0).Item(0)
 
         ' Insert in Tabelle GEO_POSITION
         strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG , ID_GEO_POSITION_ORIG ,GEO) " &
                  " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & ID_GEO_POSITION_ORIG & " , " & strSQL_GeoBin & ") " &
-                 " SELECT IDENT_CURRENT('GEO_POSITION') "
+                 " SELECT SCOPE_IDENTITY() "
 
         Dim ID_GEO_POSITION As Integer = C_Data.Table(strSQL).Rows(0).Item(0)
 
@@ -484,7 +484,7 @@ Public Class c_geo_typ_object
         RedID = C_Data.Table(" INSERT INTO GEO_GTO_KARTE   (GTO_ID, GTO_TABLE_NAME ,ID_USERS, ID_USERS_ANDERUNG ,DATUM, DATUM_ANDERUNG,TYP, ID_GEO_POSITION ) " &
                              " VALUES ( " & ID_GTO & " ,'" & TableName & "' ," & C_SharedData.ID_User & ", " & C_SharedData.ID_User & ",  " &
                              " GETDATE() , GETDATE() ,'" & strSQL_Typ & "' ," & ID_GEO_POSITION & " ) " &
-                             " SELECT IDENT_CURRENT('GEO_GTO_KARTE')").Rows(0).Item(0)
+                             " SELECT SCOPE_IDENTITY()").Rows(0).Item(0)
 
 
         Return RedID
@@ -518,12 +518,12 @@ Public Class c_geo_typ_object
         ' Insert in Tabelle GEO_POSITION
         ID_GEO_POSITION = C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) " &
                                        " VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strSQL_Geo & ") " &
-                                       " SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0).Item(0)
+                                       " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0)
 
         ' Insert in Tabelle GEO_GTO_KARTE
         ID_GeoTypKarte = C_Data.Table(" INSERT INTO GEO_GTO_KARTE   (GTO_ID, GTO_TABLE_NAME, TYP, BESCHREIBUNG, ID_USERS,ID_USERS_ANDERUNG,DATUM,DATUM_ANDERUNG) " &
                                       " VALUES ( " & ID_GTO & " , '" & TableName & "' ,'" & strTyp & "', " & If(strBeschreibung = "", "NULL", "'" & Replace(Left(strBeschreibung, 200), "'", "''") & "'") & "," & C_SharedData.ID_User & "," & C_SharedData.ID_User & ", GETDATE(), GETDATE()  ) " &
-                                      "SELECT IDENT_CURRENT('GEO_GTO_KARTE')  ").Rows(0).Item(0).ToString
+                                      "SELECT SCOPE_IDENTITY()  ").Rows(0).Item(0).ToString
 
 
         ' Update GEO_GTO_KARTE -Tabelle
