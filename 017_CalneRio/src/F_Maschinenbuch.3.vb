@@ -290,10 +290,10 @@ Partial Public Class F_Maschinenbuch
 
             Else ' INSERT GEO_POSITION
 
-                ' The position row is inserted and linked in one batch; IDENT_CURRENT reads the
-                ' latest identity of GEO_POSITION, so the machine then points at the row just
+                ' The position row is inserted and linked in one batch; SCOPE_IDENTITY reads the
+                ' identity this batch gave GEO_POSITION, so the machine then points at the row just
                 ' written.
-                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & "GETDATE() , GETDATE() , " & sqlGeo & ") " & "UPDATE MASCHINENBUCH SET ID_GEO_POSITION = " & "(SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & IdMaschinenbuch
+                strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & "," & "GETDATE() , GETDATE() , " & sqlGeo & ") " & "UPDATE MASCHINENBUCH SET ID_GEO_POSITION = " & "(SELECT SCOPE_IDENTITY()) WHERE ID = " & IdMaschinenbuch
 
             End If
 
