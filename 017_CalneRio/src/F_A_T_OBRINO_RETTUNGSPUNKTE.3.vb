@@ -236,12 +236,12 @@ Partial Public Class F_A_T_OBRINO_RETTUNGSPUNKTE
             If uctGeoPositionLat.Value <> "" And uctGeoPositionLong.Value <> "" Then
                 Dim GeoClass As C_GeoData = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
                 Dim GEOSQL As String
-                ' Both statements run as one batch; the new link takes the value IDENT_CURRENT
-                ' reports for GEO_POSITION right after the insert.
+                ' Both statements run as one batch; the new link takes the value SCOPE_IDENTITY
+                ' reports for the GEO_POSITION insert just before.
                 GEOSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  " &
                     "VALUES(" & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " &
                     GeoClass.GetSQL_Geometry_Point(New GalleZa.GeoPoint(GeoCoordWGS84.Latitude, GeoCoordWGS84.Longitude)) & ") " &
-                    "UPDATE T_OBRINO_RETTUNGSPUNKTE SET ID_GEO_POSITIONEN = (SELECT IDENT_CURRENT('GEO_POSITION')) " &
+                    "UPDATE T_OBRINO_RETTUNGSPUNKTE SET ID_GEO_POSITIONEN = (SELECT SCOPE_IDENTITY()) " &
                     "WHERE ID = " & ID
                 C_Data.ExecuteSQL(GEOSQL)
             End If
