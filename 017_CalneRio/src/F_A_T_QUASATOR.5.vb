@@ -30,25 +30,24 @@ Partial Public Class F_A_T_QUASATOR
         Select Case geoTyp
             Case "POLYGON"
                 ' geschlossenes polygon ?
-                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude Then
+                If lPoints(0).Latitude <> lPoints(lPoints.Count - 1).Latitude OrElse lPoints(0).Longtitude <> lPoints(lPoints.Count - 1).Longtitude Then
                     geoPoints.Add(New GeoPoint(lPoints(0).Latitude, lPoints(0).Longtitude))
                 End If
 
                 Dim geoD As New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
                 Dim strGeoD As String = geoD.GetSQL_Geometry_Polygon(geoPoints)
 
-                ' The insert and SELECT IDENT_CURRENT run in one batch, so the returned value is
-                ' read right after this row was added. The polygon gets one T_QUASATOR_GEO row for
-                ' all its points.
+                ' The insert and SELECT SCOPE_IDENTITY run in one batch, so the returned value is
+                ' the ID of this row. The polygon gets one T_QUASATOR_GEO row for all its points.
                 Dim ID_TEXT As Integer = CInt(C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  " &
                                                                               "VALUES ( " & ID_WO & " ,'POLYGON'  ) " &
-                                                                              "SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString)
+                                                                              "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString)
 
-                ' IDENT_CURRENT('GEO_POSITION') must be read after the GEO_POSITION insert in the
+                ' SCOPE_IDENTITY() must be read after the GEO_POSITION insert in the
                 ' same batch. Only then does the link point at the geometry just written.
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  " &
                                   "VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoD & ") " &
-                                  "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_TEXT)
+                                  "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & ID_TEXT)
             Case "LINE"
                 Dim geoD As New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
                 Dim strGeoD As String = geoD.GetSQL_Geometry_Line(geoPoints)
@@ -56,11 +55,11 @@ Partial Public Class F_A_T_QUASATOR
                 ' Lines are stored with TYP 'LINESTRING', not with the 'LINE' value passed in.
                 Dim ID_TEXT As Integer = CInt(C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP )  " &
                                                                               "VALUES ( " & ID_WO & " ,'LINESTRING'  ) " &
-                                                                              "SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString)
+                                                                              "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString)
 
                 C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  " &
                                   "VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoD & ") " &
-                                  "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_TEXT)
+                                  "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & ID_TEXT)
 
             ' Any type other than POLYGON and LINE is stored as 'POI' unless it is 'TEXT'. Each
             ' point gets its own T_QUASATOR_GEO row and its own GEO_POSITION.
@@ -78,11 +77,11 @@ Partial Public Class F_A_T_QUASATOR
                     ' inside the SQL literal.
                     Dim ID_S As Integer = CInt(C_Data.Table(" INSERT INTO T_QUASATOR_GEO   (ID_T_QUASATOR,TYP, INFO )  " &
                                                                               "VALUES ( " & ID_WO & " ,'" & newTyp & "', " & IIf(strINFO = "", "NULL", "'" & Replace(strINFO, "'", "''") & "'") & " ) " &
-                                                                              "SELECT IDENT_CURRENT('T_QUASATOR_GEO')  ").Rows(0)(0).ToString)
+                                                                              "SELECT SCOPE_IDENTITY()  ").Rows(0)(0).ToString)
 
                     C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO)  " &
                                       "VALUES( " & C_SharedData.ID_User & "," & C_SharedData.ID_User & ",GETDATE() , GETDATE() , " & strGeoD & ") " &
-                                      "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT IDENT_CURRENT('GEO_POSITION')) WHERE ID = " & ID_S)
+                                      "UPDATE T_QUASATOR_GEO SET ID_GEO_POSITION = (SELECT SCOPE_IDENTITY()) WHERE ID = " & ID_S)
                 Next
         End Select
 
@@ -106,18 +105,19 @@ Partial Public Class F_A_T_QUASATOR
     End Sub
 
     ''' <summary>
-    ''' Int floors the value. Example: 51.2345 gives 51, 0.2345*60 = 14.07 gives 14', and 0.07*60 =
-    ''' 4.2''. Result: "51° 14' 4.2''". For -1.5, Int gives -2, so the result is "-2° 30' 0''".
+    ''' The absolute value is split and the sign is put in front. Example: 51.2345 gives 51,
+    ''' 0.2345*60 = 14.07 gives 14', and 0.07*60 = 4.2''. Result: "51° 14' 4.2''". For -1.5 the
+    ''' result is "-1° 30' 0''".
     ''' </summary>
     Private Function CalcGMS(ByVal pDec As Double) As String
         Dim ResultGMS As String
 
-        Dim Grad As Integer = Int(pDec)
-        Dim Min As Double = pDec - Grad
+        Dim Grad As Integer = Int(Math.Abs(pDec))
+        Dim Min As Double = Math.Abs(pDec) - Grad
         Dim OrigMin As Integer = Int(Min * 60)
         Dim OrigSek As Double = Math.Round((Min * 60 - OrigMin) * 60, 2, MidpointRounding.AwayFromZero)
 
-        ResultGMS = Grad & "° " & OrigMin & "' " & OrigSek & "''"
+        ResultGMS = If(pDec < 0, "-", "") & Grad & "° " & OrigMin & "' " & OrigSek & "''"
 
         CalcGMS = ResultGMS
     End Function
