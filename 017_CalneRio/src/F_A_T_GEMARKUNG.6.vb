@@ -25,10 +25,10 @@ Partial Public Class F_A_T_GEMARKUNG
     ''' </summary>
     Private Function CalcGMS(pDec As Double) As String
         Dim GMS As String
-        Dim G As Integer = Int(pDec)
-        Dim M As Integer = Int((pDec - G) * 60)
-        Dim S As Double = Math.Round(((pDec - G) * 60 - M) * 60, 2, MidpointRounding.AwayFromZero)
-        GMS = CStr(G) & "° " & CStr(M) & "' " & CStr(S) & "''"
+        Dim G As Integer = Int(Math.Abs(pDec))
+        Dim M As Integer = Int((Math.Abs(pDec) - G) * 60)
+        Dim S As Double = Math.Round(((Math.Abs(pDec) - G) * 60 - M) * 60, 2, MidpointRounding.AwayFromZero)
+        GMS = If(pDec < 0, "-", "") & CStr(G) & "° " & CStr(M) & "' " & CStr(S) & "''"
         Return GMS
     End Function
 
