@@ -1088,7 +1088,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.clSaldoTotalAllStd.StylePriority.UseBorders = False
         Me.clSaldoTotalAllStd.StylePriority.UseFont = False
         Me.clSaldoTotalAllStd.StylePriority.UseTextAlignment = False
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.clSaldoTotalAllStd.Summary = XrSummary4
         Me.clSaldoTotalAllStd.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
@@ -1137,7 +1137,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.lcSaldoDiffSum.StylePriority.UseBorders = False
         Me.lcSaldoDiffSum.StylePriority.UseFont = False
         Me.lcSaldoDiffSum.StylePriority.UseTextAlignment = False
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.lcSaldoDiffSum.Summary = XrSummary5
         Me.lcSaldoDiffSum.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
@@ -1155,7 +1155,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.lcSaldoIstSum.StylePriority.UseBorders = False
         Me.lcSaldoIstSum.StylePriority.UseFont = False
         Me.lcSaldoIstSum.StylePriority.UseTextAlignment = False
-        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.lcSaldoIstSum.Summary = XrSummary6
         Me.lcSaldoIstSum.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
@@ -1173,7 +1173,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.lcSaldoSollSum.StylePriority.UseBorders = False
         Me.lcSaldoSollSum.StylePriority.UseFont = False
         Me.lcSaldoSollSum.StylePriority.UseTextAlignment = False
-        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.lcSaldoSollSum.Summary = XrSummary7
         Me.lcSaldoSollSum.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
@@ -1307,7 +1307,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.xrlTotalDienst.StylePriority.UseBorders = False
         Me.xrlTotalDienst.StylePriority.UseFont = False
         Me.xrlTotalDienst.StylePriority.UseTextAlignment = False
-        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.xrlTotalDienst.Summary = XrSummary8
         Me.xrlTotalDienst.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
@@ -1527,7 +1527,7 @@ Partial Class R_LohnMitarbeiterMonth
         Me.XrLabel7.StylePriority.UseBorders = False
         Me.XrLabel7.StylePriority.UseFont = False
         Me.XrLabel7.StylePriority.UseTextAlignment = False
-        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrLabel7.Summary = XrSummary9
         Me.XrLabel7.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
