@@ -896,7 +896,7 @@ Public Class C_EudrService
 
             If sqlGeo <> "" Then
                 Dim geoPisitionId As Integer = DALLogistik.C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
-                                                                         $" VALUES( {ID_USER},{ID_USER},GETDATE() , GETDATE() , {sqlGeo}) SELECT IDENT_CURRENT('GEO_POSITION') ").Rows(0)(0)
+                                                                         $" VALUES( {ID_USER},{ID_USER},GETDATE() , GETDATE() , {sqlGeo}) SELECT SCOPE_IDENTITY() ").Rows(0)(0)
 
                 DALLogistik.C_Data.ExecuteSQL(" INSERT INTO EUDR_PRODUKT_PRODUZENT_GEOOBJEKT  " &
                                                " (ID_EUDR_PRODUZENT , ID_GEO_POSITION , NAME ,BESCHREIBUNG) " &
