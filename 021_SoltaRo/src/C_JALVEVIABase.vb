@@ -698,7 +698,7 @@ Public MustInherit Class C_JALVEVIABase
                     & "@BODY," _
                     & "@MAIL_DATE," _
                     & If(isReceived, "1", "0") & ")" _
-                    & " SELECT IDENT_CURRENT('JALVEVIA_MAIL') "
+                    & " SELECT SCOPE_IDENTITY() "
                 Dim pars() As SqlParameter = {DALLogistik.C_Data.ParBindNVarCh("BODY", -1, strBody, True),
                                               DALLogistik.C_Data.ParBindNVarCh("MAIL_FROM", -1, strFrom, True),
                                               DALLogistik.C_Data.ParBindNVarCh("MAIL_TO", -1, strMailTo, True),
