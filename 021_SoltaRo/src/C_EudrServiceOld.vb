@@ -366,7 +366,7 @@ Public Class C_EudrServiceOld
 
                                         If geoSql <> "" Then
                                             SQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " &
-                                                " VALUES( " & C_LogistikDLL.ID_USER & "," & C_LogistikDLL.ID_USER & ",GETDATE() , GETDATE() , " & geoSql & ") SELECT IDENT_CURRENT('GEO_POSITION') "
+                                                " VALUES( " & C_LogistikDLL.ID_USER & "," & C_LogistikDLL.ID_USER & ",GETDATE() , GETDATE() , " & geoSql & ") SELECT SCOPE_IDENTITY() "
                                             Dim ID_GEO_POSITION As Integer = C_Data.Table(SQL).Rows(0)(0)
 
                                             ' The geo object links the producer row to the
