@@ -353,11 +353,11 @@ Public Class C_JALVEVIA_TDN
                 ' identity. Rows(0)(0) reads that identity, the result of the second statement.
                 Dim myNewIdKopf_JALVEVIA As Integer = CInt(DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_FILE (ID_USERS, DATUM," & myCols_JALVEVIA_FILE & ") " &
                             " SELECT  " & C_LogistikDLL.ID_USER & " ID_USERS , GETDATE() DATUM , " & myCols_JALVEVIA_FILE &
-                            " FROM JALVEVIA_FILE WHERE  ID=0" & myID_File & " SELECT IDENT_CURRENT('JALVEVIA_FILE') ").Rows(0)(0))
+                            " FROM JALVEVIA_FILE WHERE  ID=0" & myID_File & " SELECT SCOPE_IDENTITY() ").Rows(0)(0))
                 ' This clones the transport order row under the new file. The status columns are
                 ' then overwritten for this status entry.
                 Dim myNewIdTYP_JALVEVIA As Integer = CInt(DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_TRANSPORT_ORDER (ID_JALVEVIA_FILE," & myCols_JALVEVIA_TO & ") " &
-                            " SELECT  " & myNewIdKopf_JALVEVIA & " ID_JALVEVIA_FILE  , " & myCols_JALVEVIA_TO & " FROM JALVEVIA_TRANSPORT_ORDER WHERE  ID=0" & myID_JALVEVIA_TABLE & " SELECT IDENT_CURRENT('JALVEVIA_TRANSPORT_ORDER') ").Rows(0)(0))
+                            " SELECT  " & myNewIdKopf_JALVEVIA & " ID_JALVEVIA_FILE  , " & myCols_JALVEVIA_TO & " FROM JALVEVIA_TRANSPORT_ORDER WHERE  ID=0" & myID_JALVEVIA_TABLE & " SELECT SCOPE_IDENTITY() ").Rows(0)(0))
 
                 ' Empty status fields are written as NULL literals instead of parameters, so NULL
                 ' never comes from the copied row. The coordinates are cut to 10 characters after
@@ -573,7 +573,7 @@ Public Class C_JALVEVIA_TDN
                                                                     "(ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG, GEO ) " &
                                                                     " SELECT " & C_LogistikDLL.ID_USER & "," & C_LogistikDLL.ID_USER & ",GETDATE(),GETDATE(), GEO " &
                                                                     " FROM GEO_POSITION WHERE ID = 0" & GeoPosID &
-                                                                    " SELECT IDENT_CURRENT('GEO_POSITION')")
+                                                                    " SELECT SCOPE_IDENTITY()")
 
                 If mySQLins.Rows.Count > 0 Then
                     DALLogistik.C_Data.ExecuteSQL("UPDATE TRANSPORTAUFTRAG SET " &
