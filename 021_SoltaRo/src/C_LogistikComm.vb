@@ -228,7 +228,7 @@ Public Class C_LogistikComm
             dt_Order = Nothing
 
             ' Creates one new JALVEVIA_FILE and JALVEVIA_TRANSPORT_ORDER pair per status entry, each copied
-            ' from the same source rows. The new IDs are read with IDENT_CURRENT in the same batch
+            ' from the same source rows. The new IDs are read with SCOPE_IDENTITY() in the same batch
             ' as each insert.
             For Each statusSub In objStatusSubRoot.Status
                 '--------------
@@ -239,7 +239,7 @@ Public Class C_LogistikComm
                                                                      C_LogistikDLL.ID_USER & " ID_USERS , GETDATE() DATUM , " & columns_JalveviaFile &
                                                                      " FROM JALVEVIA_FILE" &
                                                                      " WHERE  ID=0" & ID_T_JALVEVIA_FILE &
-                                                                     " SELECT IDENT_CURRENT('JALVEVIA_FILE') ").Rows(0).Item(0))
+                                                                     " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0))
 
 
                 '--------------
@@ -249,7 +249,7 @@ Public Class C_LogistikComm
                                                                               " SELECT TOP 1  " & newID_T_JALVEVIA_FILE & " ID_JALVEVIA_FILE  , " & columns_Order &
                                                                               " FROM JALVEVIA_TRANSPORT_ORDER" &
                                                                               " WHERE  ID =" & ID_JALVEVIA_TRANSPORT_ORDER &
-                                                                              " SELECT IDENT_CURRENT('JALVEVIA_TRANSPORT_ORDER') ").Rows(0).Item(0))
+                                                                              " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0))
 
                 ' Empty status fields are written as NULL, not as empty text. Coordinates have
                 ' commas replaced by dots and are cut to 10 characters, so "47,12345678" becomes
@@ -837,7 +837,7 @@ Public Class C_LogistikComm
             O_GEO_POSITION = DALLogistik.C_Data.Table("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG, ID_USERS, DATUM, DATUM_ANDERUNG, GEO) " &
                                                       " SELECT " & C_LogistikDLL.ID_USER & "," & C_LogistikDLL.ID_USER & ", GETDATE(), GETDATE(), GEO " &
                                                       " FROM GEO_POSITION WHERE ID = 0" & ID_GEO_POSITION &
-                                                      " SELECT IDENT_CURRENT('GEO_POSITION')")
+                                                      " SELECT SCOPE_IDENTITY()")
             If O_GEO_POSITION.Rows.Count > 0 Then
                 DALLogistik.C_Data.ExecuteSQL("UPDATE TRANSPORTAUFTRAG SET ID_GEO_POSITION = " & O_GEO_POSITION.Rows(0)(0) & " WHERE ID = 0" & newID)
             End If
@@ -1343,7 +1343,7 @@ Public Class C_LogistikComm
                                                                       "GEO " &
                                                             " FROM GEO_POSITION " &
                                                             " WHERE ID = " & mainGeoPositionId & "; " &
-                                                            " SELECT IDENT_CURRENT('GEO_POSITION')")
+                                                            " SELECT SCOPE_IDENTITY()")
 
                         If V_NEW_GEO_POSITION.Rows.Count > 0 Then
                             Dim newGeoPositionId As Integer = CInt(V_NEW_GEO_POSITION.Rows(0)(0))
