@@ -235,8 +235,8 @@ Public Class C_GMapComm
 #End Region
     ''' <summary>
     ''' Builds a degrees, minutes, seconds string with seconds rounded to two places. Example:
-    ''' 48.2575 gives 48°, then 0.2575 × 60 = 15.45 gives 15', then 0.45 × 60 = 27 gives 27''. Int
-    ''' rounds down, so -48.2575 gives -49° 44' 33''.
+    ''' 48.2575 gives 48°, then 0.2575 × 60 = 15.45 gives 15', then 0.45 × 60 = 27 gives 27''. The
+    ''' absolute value is split and the sign put in front, so -48.2575 gives -48° 15' 27''.
     ''' </summary>
     Public Shared Function CalcGMS(ByVal pDec As Double) As String
         Dim strGMS As String
@@ -245,9 +245,9 @@ Public Class C_GMapComm
         Dim lngGradzahl As Integer
 
         'Gradzahl
-        lngGradzahl = CInt(Int(pDec))
+        lngGradzahl = CInt(Int(Math.Abs(pDec)))
         'Nachkommastellen
-        dblRestMinuten = pDec - lngGradzahl
+        dblRestMinuten = Math.Abs(pDec) - lngGradzahl
         'Anzahl Minuten
         lngRestStunden = CInt(Int(dblRestMinuten * 60))
 
@@ -256,7 +256,7 @@ Public Class C_GMapComm
 
         pRes = Math.Round(pRes, 2)
 
-        strGMS = lngGradzahl & "° " & lngRestStunden & "' " & pRes & "''"
+        strGMS = If(pDec < 0, "-", "") & lngGradzahl & "° " & lngRestStunden & "' " & pRes & "''"
 
         Return strGMS
     End Function
