@@ -177,14 +177,15 @@ Public Class C_GMap
         Dim lGrad As Integer
         Dim lMinute As Integer
         Dim dSekunde As Double
-        ' Int floors toward negative infinity, so -9.123 gives "-10° 52' 37.2''".
-        lGrad = CInt(Int(pDec))
-        pDec = pDec - lGrad
+        Dim sVorzeichen As String = If(pDec < 0, "-", "")
+        ' The absolute value is split and the sign put in front, so -9.123 gives "-9° 7' 22.8''".
+        lGrad = CInt(Int(System.Math.Abs(pDec)))
+        pDec = System.Math.Abs(pDec) - lGrad
         lMinute = CInt(Int(pDec * 60))
         pDec = pDec * 60 - lMinute
         dSekunde = System.Math.Round(pDec * 60, 2)
         ' 49.558 gives 49°, 0.558*60 = 33.48 gives 33', and 0.48*60 = 28.8''. The decimal
         ' separator follows the current culture.
-        Return lGrad & "° " & lMinute & "' " & dSekunde & "''"
+        Return sVorzeichen & lGrad & "° " & lMinute & "' " & dSekunde & "''"
     End Function
 End Class
