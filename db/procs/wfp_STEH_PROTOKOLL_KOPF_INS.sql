@@ -2,4 +2,4 @@
 -- returns its ID (its other fields are written by F_StehProtokol's save).
 INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER, ID_ACL, ID_USERS, ID_USERS_ANDERUNG, DATUM, DATUM_ANDERUNG)
 VALUES (@pNummer, @pIdAcl, @pIdUSers, @pIdUsersAnderung, GETDATE(), GETDATE());
-SELECT IDENT_CURRENT('STEH_PROTOKOLL_KOPF') AS ID;
+SELECT SCOPE_IDENTITY() AS ID;
