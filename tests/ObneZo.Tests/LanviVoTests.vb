@@ -179,7 +179,7 @@ Public Class LanviVoTests
             Dim ok As Boolean = True
             Dim shown As String = WithMessageLog(Sub() ok = C_Layout.RequiredCheckDX("", gc))
             Assert.False(ok)
-            Assert.Single(System.Text.RegularExpressions.Regex.Matches(shown, "FE-GL-49"))
+            Assert.Single(System.Text.RegularExpressions.Regex.Matches(shown, "   FE-GL-49" & Environment.NewLine))
         End Using
     End Sub
 
