@@ -570,4 +570,15 @@ Public Class C_ConnStr
     End Function
 
 
+    ''' <summary>
+    ''' One keyword=value pair of a connection string. Only a value that holds the separator ";" is
+    ''' quoted; any other is written as typed.
+    ''' </summary>
+    Friend Shared Function ConnPair(ByVal keyword As String, ByVal value As String) As String
+        If Not value.Contains(";") Then Return keyword & "=" & value
+        Dim sb As New System.Text.StringBuilder()
+        System.Data.Common.DbConnectionStringBuilder.AppendKeyValuePair(sb, keyword, value)
+        Return sb.ToString()
+    End Function
+
 End Class

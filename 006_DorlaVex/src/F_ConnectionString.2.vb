@@ -110,11 +110,11 @@ Public Class F_ConnectionString
 
         ' Example: "Data Source=srv;Initial Catalog=db;Integrated
         ' Security=True;MultipleActiveResultSets=true;Encrypt=false".
-        Dim strSql As String = ConnPair("Data Source", teServer.Text) & ";" &
-                                ConnPair("Initial Catalog", teDB.Text) &
+        Dim strSql As String = C_ConnStr.ConnPair("Data Source", teServer.Text) & ";" &
+                                C_ConnStr.ConnPair("Initial Catalog", teDB.Text) &
                                  IIf(rbAuthWindows.Checked, ";Integrated Security=True", ";" &
-                                ConnPair("User ID", teUser.Text) & ";" &
-                                ConnPair("Password", tePassword.Text)) &
+                                C_ConnStr.ConnPair("User ID", teUser.Text) & ";" &
+                                C_ConnStr.ConnPair("Password", tePassword.Text)) &
                                  If(ceMARS.Checked, ";MultipleActiveResultSets=true", "") & ";Encrypt=false"
 
         C_Data.CloseConnection()
@@ -137,14 +137,6 @@ Public Class F_ConnectionString
 
         test = bolTest
 
-    End Function
-
-    Private Shared Function ConnPair(ByVal keyword As String, ByVal value As String) As String
-        ' Only a value that holds the separator ";" is quoted; any other is written as typed.
-        If Not value.Contains(";") Then Return keyword & "=" & value
-        Dim sb As New System.Text.StringBuilder()
-        System.Data.Common.DbConnectionStringBuilder.AppendKeyValuePair(sb, keyword, value)
-        Return sb.ToString()
     End Function
 
 End Class

@@ -131,11 +131,11 @@ Public Class F_ConnectionString
         ' With Windows login and MARS checked, server "srv" and database "db1" give "Data
         ' Source=srv;Initial Catalog=db1;Integrated
         ' Security=True;MultipleActiveResultSets=true;Encrypt=false".
-        _newConnectionString = ConnPair("Data Source", teServer.Text) + ";" + _
-                                ConnPair("Initial Catalog", teDB.Text) & IIf(rbAuthWindows.Checked, _
+        _newConnectionString = C_ConnStr.ConnPair("Data Source", teServer.Text) + ";" + _
+                                C_ConnStr.ConnPair("Initial Catalog", teDB.Text) & IIf(rbAuthWindows.Checked, _
                                                                     ";Integrated Security=True", _
-                                                                    ";" + ConnPair("User ID", teUser.Text) + _
-                                                                    ";" + ConnPair("Password", tePassword.Text)) & _
+                                                                    ";" + C_ConnStr.ConnPair("User ID", teUser.Text) + _
+                                                                    ";" + C_ConnStr.ConnPair("Password", tePassword.Text)) & _
                                     If(ceMARS.Checked, _
                                         ";MultipleActiveResultSets=true", "") & _
                                 ";Encrypt=false"
@@ -179,14 +179,6 @@ Public Class F_ConnectionString
         End If
 
         Return True
-    End Function
-
-    Private Shared Function ConnPair(ByVal keyword As String, ByVal value As String) As String
-        ' Only a value that holds the separator ";" is quoted; any other is written as typed.
-        If Not value.Contains(";") Then Return keyword & "=" & value
-        Dim sb As New System.Text.StringBuilder()
-        System.Data.Common.DbConnectionStringBuilder.AppendKeyValuePair(sb, keyword, value)
-        Return sb.ToString()
     End Function
 
 End Class
