@@ -25,54 +25,78 @@ kill_tree() {
   for c in $(pgrep -P "$1"); do kill_tree "$c"; done
   kill -KILL "$1" 2>/dev/null || true
 }
-# Runs group $1 with the classes that follow. A test still running after 20 minutes waits on a web service call that
-# Mono's client never completes (seen on two busy cores): the group is stopped, the test named, and the group run once more.
+# Runs group $1 with the classes that follow, each try on the classes that no earlier try finished. Mono hangs now and
+# then on two busy cores, idle: in a web service call whose answer its client never takes, or in unloading the tests'
+# app domain after the last class. When the log names no new test for 5 minutes (the longest test takes under 2), or
+# the process is still there a minute after its last class, the try is stopped (the processes it started, so a run of
+# another checkout beside it goes on) and the next one takes the classes left, the hung one again.
 run_group() {
-  local g=$1 p hung
+  local g=$1 p c n ended seen last try todo
   shift
-  for try in 1 2; do
-    xvfb-run -a -n $((90 + 20 * g)) mono "$runner" "$out/ObneZo.Tests.dll" -noshadow -parallel none -xml "TestResults.$g.xml" "$@" >"TestResults.$g.log" 2>&1 &
+  for try in 1 2 3 4; do
+    todo=()
+    for c in "$@"; do
+      grep -aqs "\"testCollectionFinished\".*\"Test collection for ObneZo.Tests.$c\"" "TestResults.$g".*.log ||
+        todo+=(-class "ObneZo.Tests.$c")
+    done
+    [ ${#todo[@]} -eq 0 ] && return
+    xvfb-run -a -n $((90 + 20 * g)) mono "$runner" "$out/ObneZo.Tests.dll" -noshadow -parallel none -json "${todo[@]}" \
+      >"TestResults.$g.$try.log" 2>&1 &
     p=$!
+    seen=0 last=$SECONDS
     while kill -0 "$p" 2>/dev/null; do
-      if hung=$(grep -m1 -oE "Long Running Test\] '[^']*', Elapsed: 00:[2-5][0-9]" "TestResults.$g.log" 2>/dev/null); then
-        echo "group $g stopped (try $try): $hung"
-        kill_tree "$p"
-        wait "$p" || true
-        continue 2
+      n=$(grep -ac '{"message":"test' "TestResults.$g.$try.log" 2>/dev/null || true)
+      ended=$(grep -ac '{"message":"testCollectionFinished"' "TestResults.$g.$try.log" 2>/dev/null || true)
+      if [ "$n" != "$seen" ]; then
+        seen=$n last=$SECONDS
+      elif ((SECONDS - last > (ended == ${#todo[@]} / 2 ? 60 : 300))); then
+        echo "group $g stopped (try $try) after: $(grep -a '{"message":"test' "TestResults.$g.$try.log" | tail -n 1 | cut -c1-300)"
+        for c in $(pgrep -x -P "$p" mono); do kill_tree "$c"; done
+        break
       fi
       sleep 10
     done
-    wait "$p"
-    return
+    wait "$p" || true
   done
-  return 1
 }
 pids=()
 for ((g = 0; g < groups; g++)); do
   args=()
-  for ((i = g; i < ${#classes[@]}; i += groups)); do args+=(-class "ObneZo.Tests.${classes[i]}"); done
+  for ((i = g; i < ${#classes[@]}; i += groups)); do args+=("${classes[i]}"); done
   run_group "$g" "${args[@]}" &
   pids+=($!)
   sleep 3
 done
-rc=0
-for p in "${pids[@]}"; do wait "$p" || rc=1; done
-python3 - <<'PY'
-import glob, xml.etree.ElementTree as ET
-n = {"passed": 0, "failed": 0, "skipped": 0}
-for f in sorted(glob.glob("TestResults.*.xml")):
-    a = ET.parse(f).getroot().find("assembly")
-    for k in n:
-        n[k] += int(a.get(k))
-    n["failed"] += int(a.get("errors", 0))
-    for t in a.iter("test"):
-        if t.get("result") == "Fail":
-            m, st = t.find("failure/message"), t.find("failure/stack-trace")
-            print(f"FAILED {t.get('name')}: {(m.text or '').strip()[:2000] if m is not None else ''}")
-            print("\n".join((st.text or "").strip().splitlines()[:8]) if st is not None else "")
-print(f"tests: {n['passed']} passed, {n['failed']} failed, {n['skipped']} skipped ({len(glob.glob('TestResults.*.xml'))} groups)")
+for p in "${pids[@]}"; do wait "$p"; done
+# The results from the logs: a test run again in a later try counts with its last result; a test that started and
+# ended with no result (its try stopped or crashed), or a class with no end, fails the run.
+python3 - "${classes[@]}" <<'PY'
+import glob, json, re, sys
+result, done = {}, set()
+for f in sorted(glob.glob("TestResults.*.*.log"), key=lambda f: [int(x) for x in re.findall(r"\d+", f)]):
+    running = None
+    for line in open(f, encoding="utf-8-sig", errors="replace"):
+        at = line.find('{"message":"test')
+        if at < 0:
+            continue
+        m = json.loads(line[at:])
+        kind = m["message"]
+        if kind == "testStarting":
+            running = m["testName"]
+            result[running] = ("hung", "no result: its try was stopped or ended")
+        elif kind in ("testPassed", "testFailed", "testSkipped") and running:
+            text = "\n".join(m.get(k) or "" for k in ("errorMessages", "stackTraces", "reason")).strip()
+            result[running] = (kind[4:].lower(), text)
+            running = None
+        elif kind == "testCollectionFinished":
+            done.add(m["collectionName"].split(".")[-1])
+n = {k: sum(1 for r, _ in result.values() if r == k) for k in ("passed", "failed", "skipped", "hung")}
+for name, (r, text) in sorted(result.items()):
+    if r in ("failed", "hung"):
+        print(f"FAILED {name}: {text[:2500]}")
+missing = [c for c in sys.argv[1:] if c not in done]
+for c in missing:
+    print(f"no end of the test class {c}")
+print(f"tests: {n['passed']} passed, {n['failed'] + n['hung']} failed, {n['skipped']} skipped")
+sys.exit(1 if n["failed"] + n["hung"] or missing else 0)
 PY
-if [ "$(ls TestResults.*.xml 2>/dev/null | wc -l)" -ne "$groups" ]; then
-  echo "a test group wrote no results"; tail -n 40 TestResults.*.log; rc=1
-fi
-exit $rc
