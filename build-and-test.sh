@@ -25,13 +25,21 @@ kill_tree() {
   for c in $(pgrep -P "$1"); do kill_tree "$c"; done
   kill -KILL "$1" 2>/dev/null || true
 }
+# The processor time, in ticks, that process $1 and its children have used.
+ticks() {
+  local c t
+  t=$(awk '{print $14 + $15}' "/proc/$1/stat" 2>/dev/null || echo 0)
+  for c in $(pgrep -P "$1"); do t=$((t + $(ticks "$c"))); done
+  echo "$t"
+}
 # Runs group $1 with the classes that follow, each try on the classes that no earlier try finished. Mono hangs now and
-# then on two busy cores, idle: in a web service call whose answer its client never takes, or in unloading the tests'
-# app domain after the last class. When the log names no new test for 5 minutes (the longest test takes under 2), or
-# the process is still there a minute after its last class, the try is stopped (the processes it started, so a run of
-# another checkout beside it goes on) and the next one takes the classes left, the hung one again.
+# then on two busy cores: in a web service call whose answer its client never takes, or in unloading the tests' app
+# domain after the last class. When a try names no new test and uses less than 2 s of processor time for 3 minutes (a
+# slow test works all along), names none for 15 minutes, or is still there a minute after its last class, it is
+# stopped (the processes it started, so a run of another checkout beside it goes on) and the next try takes the
+# classes left, the hung one again. A try that found no display counts as not run.
 run_group() {
-  local g=$1 p c n ended seen last try todo
+  local g=$1 p c n ended seen last cpu busy try todo
   shift
   for try in 1 2 3 4; do
     todo=()
@@ -43,13 +51,15 @@ run_group() {
     xvfb-run -a -n $((90 + 20 * g)) mono "$runner" "$out/ObneZo.Tests.dll" -noshadow -parallel none -json "${todo[@]}" \
       >"TestResults.$g.$try.log" 2>&1 &
     p=$!
-    seen=0 last=$SECONDS
+    seen=0 last=$SECONDS cpu=0 busy=$SECONDS
     while kill -0 "$p" 2>/dev/null; do
       n=$(grep -ac '{"message":"test' "TestResults.$g.$try.log" 2>/dev/null || true)
       ended=$(grep -ac '{"message":"testCollectionFinished"' "TestResults.$g.$try.log" 2>/dev/null || true)
+      c=$(ticks "$p")
+      ((c - cpu >= 200)) && cpu=$c busy=$SECONDS
       if [ "$n" != "$seen" ]; then
         seen=$n last=$SECONDS
-      elif ((SECONDS - last > (ended == ${#todo[@]} / 2 ? 60 : 300))); then
+      elif ((SECONDS - last > (ended == ${#todo[@]} / 2 ? 60 : 900) || (SECONDS - last > 180 && SECONDS - busy > 180))); then
         echo "group $g stopped (try $try) after: $(grep -a '{"message":"test' "TestResults.$g.$try.log" | tail -n 1 | cut -c1-300)"
         for c in $(pgrep -x -P "$p" mono); do kill_tree "$c"; done
         break
@@ -57,6 +67,10 @@ run_group() {
       sleep 10
     done
     wait "$p" || true
+    if grep -aqs "Could not open display" "TestResults.$g.$try.log"; then
+      echo "group $g found no display (try $try)"
+      mv "TestResults.$g.$try.log" "TestResults-nodisplay.$g.$try.log"
+    fi
   done
 }
 pids=()
