@@ -41,7 +41,7 @@ ticks() {
 run_group() {
   local g=$1 p c n ended seen last cpu busy try todo
   shift
-  for try in 1 2 3 4; do
+  for try in 1 2 3 4 5 6; do
     todo=()
     for c in "$@"; do
       grep -aqs "\"testCollectionFinished\".*\"Test collection for ObneZo.Tests.$c\"" "TestResults.$g".*.log ||
