@@ -39,7 +39,7 @@ ticks() {
 # stopped (the processes it started, so a run of another checkout beside it goes on) and the next try takes the
 # classes left, the hung one again. A try that found no display counts as not run.
 run_group() {
-  local g=$1 p c n ended seen last cpu busy try todo
+  local g=$1 p c n ended seen last used cpu busy try todo
   shift
   for try in 1 2 3 4 5 6; do
     todo=()
@@ -55,8 +55,8 @@ run_group() {
     while kill -0 "$p" 2>/dev/null; do
       n=$(grep -ac '{"message":"test' "TestResults.$g.$try.log" 2>/dev/null || true)
       ended=$(grep -ac '{"message":"testCollectionFinished"' "TestResults.$g.$try.log" 2>/dev/null || true)
-      c=$(ticks "$p")
-      ((c - cpu >= 200)) && cpu=$c busy=$SECONDS
+      used=$(ticks "$p")
+      ((used - cpu >= 200)) && cpu=$used busy=$SECONDS
       if [ "$n" != "$seen" ]; then
         seen=$n last=$SECONDS
       elif ((SECONDS - last > (ended == ${#todo[@]} / 2 ? 60 : 900) || (SECONDS - last > 180 && SECONDS - busy > 180))); then
