@@ -212,9 +212,9 @@ Partial Class F_A_T_KAT_ADRESSE
         ' does to the form or the item is in place when the save executes.
         fluentAPI.WithCommand(Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionSaveData()).Before(Sub() SaveItemAddedHandler())
         fluentAPI.BindCommand(bbiHistorie, Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionShowHistory())
-        ' This After handler is attached to ActionSaveData, not ActionDeleteData, so
-        ' DeleteItemAddedHandler runs after every save and never after bbiLoschen.
-        fluentAPI.WithCommand(Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionSaveData()).After(Sub() DeleteItemAddedHandler())
+        ' This After handler is attached to ActionDeleteData, so
+        ' DeleteItemAddedHandler runs after bbiLoschen.
+        fluentAPI.WithCommand(Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionDeleteData()).After(Sub() DeleteItemAddedHandler())
         fluentAPI.BindCommand(bbiLoschen, Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionDeleteData())
         fluentAPI.BindCommand(bbiAbbrechen, Sub(x As T_KAT_ADRESSE_ViewModel) x.ActionCancelEdit())
         fluentAPI.BindCommand(bbiClose, Sub(x As T_KAT_ADRESSE_ViewModel) x.CloseForm())
