@@ -11,10 +11,11 @@ Partial Public Class F_A_T_KAT_ADRESSE
     ''' </summary>
     Public Sub New()
         InitializeComponent()        ' Diese Regel beim Ausführen unbedingt belassen
-        ' Registers on the application-wide default container rather than a form-local one, so
-        ' every new form registers another repository that all consumers of that container can
-        ' resolve.
-        DevExpress.Mvvm.ServiceContainer.Default.RegisterService(New CommDataRepository, False)
+        ' Registers on the application-wide default container rather than a form-local one; the
+        ' repository is unregistered again when this form is disposed.
+        Dim repository As New CommDataRepository
+        DevExpress.Mvvm.ServiceContainer.Default.RegisterService(repository, False)
+        AddHandler Me.Disposed, Sub(sender, e) DevExpress.Mvvm.ServiceContainer.Default.UnregisterService(repository)
     End Sub
 
 End Class

@@ -16,6 +16,8 @@ namespace DevExpress.Mvvm
             services.Add(service);
         }
 
+        public void UnregisterService(object service) { services.Remove(service); }
+
         public T GetService<T>() where T : class
         {
             for (int i = services.Count - 1; i >= 0; i--)
