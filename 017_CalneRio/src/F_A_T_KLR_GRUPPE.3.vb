@@ -157,16 +157,16 @@ Partial Public Class F_A_T_KLR_GRUPPE
             ' The update is keyed by the ID stored in the focused row, not by the editor value.
             intID = gvGruppe.GetDataRow(gvGruppe.FocusedRowHandle).Item("ID").ToString
             LanviVo.C_Layout.ExecuteFormatSQL("T_KLR_GRUPPE", "ID", intID,
-                                         {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz.Value}, {"LANG", uctLang},
+                                         {{"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang},
                                          {"ID_T_KLR_BEREICH", uchBereich}, {"LDNR", ucnLDNR}, {"STANDART", uccStandart}, {"UNZULASSIG", uccUnzulassig}})
-            ' Setzt bei allen anderen Gruppen den Standart auf 0
-            If uccStandart.ValueChecked = True Then
-                ' The WHERE has no table filter, so the default flag is cleared on groups of every
-                ' accounting table.
-                C_Data.ExecuteSQL("UPDATE T_KLR_GRUPPE SET STANDART = 0 WHERE ID <> " & intID)
-            End If
+        End If
+        ' Setzt bei allen anderen Gruppen den Standart auf 0
+        If uccStandart.ValueChecked = True Then
+            ' The WHERE is limited to the selected accounting table.
+            C_Data.ExecuteSQL("UPDATE T_KLR_GRUPPE SET STANDART = 0 WHERE ID <> " & intID & " AND ID_T_KLR_TABELLE = " & CInt("0" & uchKLRTable.ValueID))
         End If
         EnableButtons(True)
+        bbiNeu.Tag = ""
         ' Reloads and refocuses the saved group by its ID.
         RefreshGrid(intID)
     End Sub
@@ -202,6 +202,7 @@ Partial Public Class F_A_T_KLR_GRUPPE
 
 #Region "bbiAbbrechen_ItemClick"
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvGruppe_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
