@@ -166,6 +166,7 @@ Partial Public Class F_A_T_KLR_KOSTENART
                 xParam(8) = DorlaVex.C_Data.ParBindNVarCh("BAR_KA", uctBarKA.ValueMaxLenght, uctBarKA.Value)
 
                 DorlaVex.C_Data.Table(_table, xParam)
+                bbiNeu.Tag = ""
                 ' The entered ID is used to refocus the new row after the reload.
                 SelID = CInt(ucnID.Value)
             Else
@@ -177,7 +178,7 @@ Partial Public Class F_A_T_KLR_KOSTENART
                 _column = "ID"
                 Dim _filter As String = "" & SelID
                 Dim _controls As Object(,) = {
-                {"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz.Value}, {"LANG", uctLang},
+                {"ID", ucnID}, {"NUMMER", ucnNummer}, {"KURZ", uctKurz}, {"LANG", uctLang},
                 {"LDNR", ucnLDNR}, {"STANDART", uccStandart}, {"UNZULASSIG", uccUnzulassig},
                 {"ID_T_KLR_GRUPPE", uchKLRGruppe},
                 {"BAR_KA", uctBarKA}}
@@ -234,6 +235,7 @@ Partial Public Class F_A_T_KLR_KOSTENART
 #Region "Button Abbrechen"
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Refilling the editors from the focused row discards the unsaved input.
+        bbiNeu.Tag = ""
         gvKostenart_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
