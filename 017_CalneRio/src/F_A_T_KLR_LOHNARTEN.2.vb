@@ -283,6 +283,12 @@ Partial Public Class F_A_T_KLR_LOHNARTEN
         uchWarenkatalog.ValueID = ""
         uchWarenkatalog.Value = ""
         uchWarenkatalog.ValueLong = ""
+        uchStundenFaktor.ValueID = ""
+        uchStundenFaktor.Value = ""
+        uchStundenFaktor.ValueLong = ""
+        uchKostenFaktor.ValueID = ""
+        uchKostenFaktor.Value = ""
+        uchKostenFaktor.ValueLong = ""
         ' All flags were just cleared, so the catalogue link must be open again.
         uchWarenkatalog.ValueLock = False
         uctBarLohnart.Value = ""
