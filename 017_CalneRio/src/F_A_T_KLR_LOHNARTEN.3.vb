@@ -260,7 +260,10 @@ Partial Public Class F_A_T_KLR_LOHNARTEN
                     Dim drTEMP As DataRow
                     Dim sqlParam() As Microsoft.Data.SqlClient.SqlParameter = {ParBindInt32("ID_WARENKAT", sID_WARENKATALOG)}
                     dtTEMP = Table("wfp_WARENKATALOG_SEL", sqlParam)
-                    If dtTEMP.Rows.Count = 0 Then Exit Sub
+                    If dtTEMP.Rows.Count = 0 Then
+                        f.Dispose()
+                        Exit Sub
+                    End If
                     drTEMP = dtTEMP.Rows(0)
                     uchWarenkatalog.ValueID = sID_WARENKATALOG
                     uchWarenkatalog.Value = drTEMP.Item("NUMMER").ToString()
@@ -333,7 +336,7 @@ Partial Public Class F_A_T_KLR_LOHNARTEN
             dtTest = Table("wfp_WARENKATALOG_SEL", sqlParam)
             If dtTest.Rows.Count Then
                 Dim drTest As DataRow = dtTest.Rows(0)
-                If drTest.Item("ID_T_ME") <> sID_ME Then C_MssgBox.Meldung("IN-HV-02", ucMssgBoxTyp.Information) 'Einheit git nech
+                If Not IsDBNull(drTest.Item("ID_T_ME")) AndAlso drTest.Item("ID_T_ME") <> sID_ME Then C_MssgBox.Meldung("IN-HV-02", ucMssgBoxTyp.Information) 'Einheit git nech
             End If
         End If
     End Sub
