@@ -161,6 +161,7 @@ Partial Public Class F_A_T_KONTO
                 Where = "UPDATE T_KONTO SET STANDART = 0 WHERE KONTOART = " & uchKontoArt.Value & " AND ID <> " & intID
                 C_Data.ExecuteSQL(Where)
             End If
+            bbiNeu.Tag = ""
             EnableButtons(True)
             RefreshGrid(intID)
         End If
@@ -188,6 +189,7 @@ Partial Public Class F_A_T_KONTO
         Me.Close()
     End Sub
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvKonto_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
