@@ -54,10 +54,12 @@ Partial Public Class F_A_T_LAGER
         If (ucnID.Value = "" Or gvMain.FocusedRowHandle < 0) Then Exit Function
 
         Dim rowCount As Integer = 0
+        Dim idValue As Long
+        If Not Long.TryParse(ucnID.Value, idValue) Then Exit Function
 
         rowCount = DorlaVex.C_Data.Table("SELECT COUNT(T_LAGER.ID) AS POCET  " _
                                                     & "FROM T_LAGER  " _
-                                                    & "WHERE T_LAGER.ID =" & ucnID.Value _
+                                                    & "WHERE T_LAGER.ID =" & idValue.ToString _
                                                     & IIf(bbiNeu.Tag = "NEW", "", " AND T_LAGER.ID <> " & gvMain.GetDataRow(gvMain.FocusedRowHandle)("ID").ToString)).Rows(0).Item("POCET")
         UniqueID = rowCount
     End Function
