@@ -125,6 +125,7 @@ Partial Public Class F_A_T_MASSNAHME
                     }
                     C_Data.Table("midetor_T_MASSNAHME_INS", Pars)
                     ID = ucnID.Value
+                    bbiNeu.Tag = ""
                 End If
                 LanviVo.C_Layout.ExecuteFormatSQL("T_MASSNAHME", "ID", ID, {
                         {"NUMMER", uctNummer},
@@ -174,6 +175,7 @@ Partial Public Class F_A_T_MASSNAHME
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvMassnahme_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
