@@ -327,6 +327,7 @@ Partial Public Class F_A_T_ME
                         {"XRECH_UBL", Me.uctXrech}}
             LanviVo.C_Layout.ExecuteFormatSQL(pTable, keyName, keyVal, FieldsValue)
             SelId = CInt(keyVal)
+            Me.bbiNeu.Tag = ""
             ' Only one unit may be the default. After saving a default, every other row is
             ' cleared; e.g. saving ID 3 as default sets STANDART = 0 on all rows except ID 3.
             If (Me.uccStandart.ValueChecked = true) Then
@@ -372,6 +373,7 @@ Partial Public Class F_A_T_ME
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         
         ' The editors are reloaded from the focused row, which drops unsaved input.
+        Me.bbiNeu.Tag = ""
         Call  _
             Me.gvME_FocusedRowChanged(Nothing, Nothing)
         Me.ucnID.ValueLock = true
