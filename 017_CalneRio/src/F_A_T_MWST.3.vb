@@ -115,6 +115,14 @@ Partial Public Class F_A_T_MWST
 		ucnLDNR.Value = ""
 		uccUnzulassig.ValueChecked = False
 		uccStandart.ValueChecked = False
+		uchNationen.ValueID = ""
+		uchNationen.Value = ""
+		uchNationen.ValueLong = ""
+		uccIstAugangsRechnung.ValueChecked = False
+		uctSteuercode.Value = ""
+		uctSteuerGutschriften.Value = ""
+		ucrTextbaustein.Value = ""
+		ucrBemerkung.Value = ""
 		' The ID can be edited only for a new record. Cancel and RefreshGrid lock it again.
 		ucnID.ValueLock = False
 		uctNummer.Focus()
