@@ -324,7 +324,7 @@ Partial Public Class F_A_T_NATIONEN
         UniqueKurz = False
 
 
-        If uctKurzNational.Value <> "" And gvNationen.FocusedRowHandle >= 0 Then  'ONLY WHEN EDIT  or  NEW and value <> EMPTY
+        If uctKurzInternational.Value <> "" And gvNationen.FocusedRowHandle >= 0 Then  'ONLY WHEN EDIT  or  NEW and value <> EMPTY
 
             Dim tmp_SQL As String
             Dim tmp_ID As String
