@@ -184,6 +184,7 @@ Partial Public Class F_A_T_NETTOTAGE : Inherits RibbonForm
             If uccStandart.ValueChecked Then
                 C_Data.ExecuteSQL("UPDATE T_NETTOTAGE SET STANDART = 0 WHERE ID <> " & mRowHandle)
             End If
+            bbiNeu.Tag = ""
             EnableButtons(True)
             RefreshGrid(mRowHandle)
         End If
@@ -213,6 +214,7 @@ Partial Public Class F_A_T_NETTOTAGE : Inherits RibbonForm
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Reloading from the focused row discards unsaved input.
+        bbiNeu.Tag = ""
         gvNETTOTAGE_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
