@@ -234,6 +234,7 @@ Partial Public Class F_A_T_NEWS_KAT
                         Catch ex As Exception
                             Meldung("FE-GL-34{" + vbCrLf + ex.Message + "}", ucMssgBoxTyp.Exclamation)
                             Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
