@@ -302,6 +302,7 @@ Partial Public Class F_A_T_NEWS_TARGETS
                         Catch _ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & _ex.Message & "}", ucMssgBoxTyp.Exclamation, "", "")               'Fehler beim Löschen der Daten
                             C_Data.Rollback()
+                            bolDelete = False
                         End Try
                     Next
                 End If
