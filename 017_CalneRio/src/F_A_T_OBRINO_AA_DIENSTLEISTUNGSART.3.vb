@@ -172,7 +172,7 @@ Partial Public Class F_A_T_OBRINO_AA_DIENSTLEISTUNGSART
                         "(ID,NUMMER,KURZ,LANG,UNZULASSIG) VALUES " &
                         "(@ID,@NUMMER,@KURZ,@LANG,@UNZULASSIG) ",
                          C_Data.ParBindInt32("ID", ucnTabelleID.Value),
-                         C_Data.ParBindNVarCh("NUMMER", uctTabelleNummer.ValueMaxLenght, uctTabelleKurz.Value),
+                         C_Data.ParBindNVarCh("NUMMER", uctTabelleNummer.ValueMaxLenght, uctTabelleNummer.Value),
                          C_Data.ParBindNVarCh("KURZ", uctTabelleKurz.ValueMaxLenght, uctTabelleKurz.Value),
                          C_Data.ParBindNVarCh("LANG", uctTabelleLang.ValueMaxLenght, uctTabelleLang.Value),
                          C_Data.ParBindBit("UNZULASSIG", uccTabelleUnzulassig.ValueChecked))
@@ -438,10 +438,10 @@ Partial Public Class F_A_T_OBRINO_AA_DIENSTLEISTUNGSART
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub uctNummer_ValueKeyPress(ByRef e As System.Windows.Forms.KeyPressEventArgs) Handles uctTabelleNummer.ValueKeyPress
-        ' Only the digits 0 to 9 reach the field. Every other key press is marked handled and
-        ' dropped.
+        ' Only the digits 0 to 9 and Backspace reach the field. Every other key press is marked
+        ' handled and dropped.
         Select Case e.KeyChar
-            Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
+            Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", ControlChars.Back
                 ' ok Zeichen, nix zu machen
             Case Else
                 ' Alle weiteren Zeichen an Textfeld Steuerung aussetzen
