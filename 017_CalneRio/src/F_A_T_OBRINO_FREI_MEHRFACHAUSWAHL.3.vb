@@ -182,6 +182,11 @@ Partial Public Class F_A_T_OBRINO_FREI_MEHRFACHAUSWAHL
                                   {"STANDART", uccTabelleStandart},
                                   {"UNZULASSIG", uccTabelleUnzulassig}})
         Catch ex As Exception
+            If bbiNeu.Tag = "NEW" Then
+                DorlaVex.C_Data.ExecuteSQL("DELETE FROM T_OBRINO_FREIE_MEHRFACHAUSWAHL WHERE ID=0" & IDNew)
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
         Finally
             ' This is in Finally so that only one entry keeps STANDART set, even when the update
             ' above throws.
@@ -321,7 +326,7 @@ Partial Public Class F_A_T_OBRINO_FREI_MEHRFACHAUSWAHL
 
     Private Function UniqueID() As Boolean
         UniqueID = False
-        If ucnTabelleID.Value = "" Or gvData.FocusedRowHandle < 0 Then
+        If ucnTabelleID.Value = "" Or (bbiNeu.Tag <> "NEW" And gvData.FocusedRowHandle < 0) Then
             Exit Function
         End If
 
