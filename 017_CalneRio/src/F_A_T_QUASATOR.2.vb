@@ -165,7 +165,7 @@ Partial Public Class F_A_T_QUASATOR
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue
         bbiLoschen.Enabled = (Not bolReadOnly) And pValue And gvQuasator.FocusedRowHandle >= 0
-        bbiCopy.Enabled = (Not bolReadOnly) And pValue
+        bbiCopy.Enabled = (Not bolReadOnly) And pValue And gvQuasator.FocusedRowHandle >= 0
         bbiClose.Enabled = pValue
         bbiExport.Enabled = pValue
         bbiPrintPreview.Enabled = pValue
