@@ -288,7 +288,7 @@ Partial Public Class F_A_T_QUASATOR
         If IdGeoPosition = "" Then
             Dim RowHandle As Integer
             RowHandle = Me.gvQuasator.LocateByDisplayText(RowHandle, Me.gvQuasator.Columns("ID"), IdTQuasator)
-            Me.gvQuasator.TopRowIndex = RowHandle
+            If RowHandle <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then Me.gvQuasator.TopRowIndex = Me.gvQuasator.GetVisibleIndex(RowHandle)
         Else
             Me.uchACL.Focus()
         End If
