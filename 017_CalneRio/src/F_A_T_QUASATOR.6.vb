@@ -164,7 +164,7 @@ Partial Public Class F_A_T_QUASATOR
 
         Protected _MarkerImage As Image = Nothing
         Protected _Text As String = ""
-        Protected Font As Font = New Font("Consolas", 11.0F, FontStyle.Bold)
+        Protected Shared Font As Font = New Font("Consolas", 11.0F, FontStyle.Bold)
         Protected _FColor As Brush = Brushes.Orange
         Public Bearing As Single?
 
