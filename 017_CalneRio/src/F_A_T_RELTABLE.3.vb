@@ -295,6 +295,8 @@ Partial Public Class F_A_T_RELTABLE
     ' is enabled, so the refocus there would be refused in edit mode.
     Call EnableButtons(True)
 
+    bbiNeu.Tag = ""
+
     Call RefreshGrid(pId)
 
   End Sub
@@ -346,6 +348,7 @@ Partial Public Class F_A_T_RELTABLE
 
   Private Sub bbiAbbrechen_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
 
+    bbiNeu.Tag = ""
     gvReltable_FocusedRowChanged(Nothing, Nothing)
     ucnID.ValueLock = True 'focus auf erste ctl. feld
     Call EnableButtons(True)
