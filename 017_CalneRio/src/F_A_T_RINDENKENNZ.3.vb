@@ -206,6 +206,7 @@ Partial Public Class F_A_T_RINDENKENNZ
         End If
 
         EnableButtons(True)
+        bbiNeu.Tag = ""
         ' Rebinds the grid and refocuses the saved row by its ID.
         RefreshGrid(lnGridIndex)
 
