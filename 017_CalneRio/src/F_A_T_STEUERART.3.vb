@@ -156,6 +156,7 @@ Partial Public Class F_A_T_STEUERART
         End If
 
         EnableButtons(True)
+        bbiNeu.Tag = ""
 
         ' Reloads the grid and refocuses the saved row.
         RefreshGrid(NewId)
@@ -186,6 +187,7 @@ Partial Public Class F_A_T_STEUERART
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvSteuer_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
