@@ -286,6 +286,7 @@ Partial Public Class F_A_T_TEXTBAUSTEIN
 
         ' Cancel reloads the editors from the focused row, which discards unsaved input.
         gvTextBaus_FocusedRowChanged(Nothing, Nothing)
+        ucnID.ValueLock = True
         EnableButtons(True)
 
     End Sub
