@@ -155,6 +155,7 @@ Partial Public Class F_A_T_TRANSPORTMITTEL
                 C_Data.ExecuteSQL("UPDATE T_TRANSPORTMITTEL SET STANDART = 0 WHERE ID <> " & pID)
             End If
 
+            bbiNeu.Tag = ""
             Call EnableButtons(True)
             Call RefreshGrid(pID)
 
@@ -205,6 +206,7 @@ Partial Public Class F_A_T_TRANSPORTMITTEL
 
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Reloads the fields from the focused row, discarding unsaved edits.
+        bbiNeu.Tag = ""
         gvKostenart_FocusedRowChanged(Nothing, Nothing)
         Me.ucnID.ValueLock = True
         Call EnableButtons(True)
