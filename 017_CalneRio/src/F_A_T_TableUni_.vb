@@ -140,7 +140,7 @@ Partial Public Class F_A_T_TableUni
         ' Called only after gvMem exists, because EnableButtons calls gvMem.SetValue.
         EnableButtons(True)
 
-        C_Position.LoadFormDX(Me, New DevExpress.XtraGrid.GridControl() {gcData})
+        C_Position.LoadFormDX(Me, tbl_Name, New DevExpress.XtraGrid.GridControl() {gcData})
         MyBase.ShowDialog()
 
         ' ShowDialog blocks until the form closes. The result depends only on pReadOnly, not on
