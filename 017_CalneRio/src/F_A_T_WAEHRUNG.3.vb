@@ -172,6 +172,7 @@ Partial Public Class F_A_T_WAEHRUNG
         End If
 
 
+        bbiNeu.Tag = ""
         EnableButtons(True)
         RefreshGrid(vWaehrungID)
     End Sub
@@ -206,6 +207,7 @@ Partial Public Class F_A_T_WAEHRUNG
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Reloads the editors from the focused row, which discards the changes.
+        bbiNeu.Tag = ""
         gvWaehrung_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
