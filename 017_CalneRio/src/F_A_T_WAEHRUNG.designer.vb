@@ -956,7 +956,7 @@ Partial Class F_A_T_WAEHRUNG
         Ribbon = rcTabelle
         StartPosition = FormStartPosition.Manual
         StatusBar = rsbWaehrung
-        Text = "Güteklasse$ "
+        Text = "Währung$ "
         CType(rcTabelle, ComponentModel.ISupportInitialize).EndInit()
         CType(badcWaehrungDx, ComponentModel.ISupportInitialize).EndInit()
         CType(pmExport, ComponentModel.ISupportInitialize).EndInit()
