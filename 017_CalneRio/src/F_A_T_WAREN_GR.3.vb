@@ -90,8 +90,11 @@ Partial Public Class F_A_T_WAREN_GR
 				If LanviVo.C_Layout.RequiredCheckDX("", gcWEinhei) = True Then
 					Dim wID As Int32
 					If CType(bbiNeu.Tag, String) = "NEW" Then
+						Dim sql As String = " SELECT  ISNULL(MAX(T_WAREN_EINH.ID),0) +1 AS NEW_ID " _
+										  & " FROM T_WAREN_EINH "
+						ucnIDEinh.Value = C_Data.Table(sql).Rows(0)("NEW_ID")
 						Dim sqlInsert As String = "midetor_T_WAREN_EINH_INS"
-						C_Data.Table(sqlInsert, {C_Data.ParBindInt32("ID", ucnID.Value),
+						C_Data.Table(sqlInsert, {C_Data.ParBindInt32("ID", ucnIDEinh.Value),
 												C_Data.ParBindNVarCh("KURZ", uctKurzEinh.ValueMaxLenght, uctKurzEinh.Value)})
 						wID = ucnIDEinh.Value
 					Else
@@ -99,7 +102,7 @@ Partial Public Class F_A_T_WAREN_GR
 					End If
 
 					LanviVo.C_Layout.ExecuteFormatSQL("T_WAREN_EINH", "ID", wID,
-													  {{"ID", ucnID},
+													  {{"ID", ucnIDEinh},
 													  {"NUMMER", uctNummerEinh},
 													  {"KURZ", uctKurzEinh},
 													  {"LANG", uctLangEinh},
