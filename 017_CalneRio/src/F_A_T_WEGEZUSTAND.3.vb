@@ -152,12 +152,13 @@ Partial Public Class F_A_T_WEGEZUSTAND
                                                                                 {"LDNR", ucnLDNR},
                                                                                 {"STANDART", uccStandart},
                                                                                 {"UNZULASSIG", uccUnzulassig}})
-            ' Only one entry may be the default, so saving a default clears STANDART on every
-            ' other row. This runs only in the edit branch.
-            If uccStandart.ValueChecked Then
-                C_Data.ExecuteSQL("UPDATE T_WEGEZUSTAND SET STANDART = 0 WHERE ID <> " & sId)
-            End If
         End If
+        ' Only one entry may be the default, so saving a default clears STANDART on every
+        ' other row. This runs for both new and edited entries.
+        If uccStandart.ValueChecked Then
+            C_Data.ExecuteSQL("UPDATE T_WEGEZUSTAND SET STANDART = 0 WHERE ID <> " & sId)
+        End If
+        Me.bbiNeu.Tag = ""
         EnableButtons(True)
         RefreshGrid(sId)
     End Sub
@@ -186,6 +187,7 @@ Partial Public Class F_A_T_WEGEZUSTAND
         Close()
     End Sub
     Private Sub bbiAbbrechen_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        Me.bbiNeu.Tag = ""
         Call gvWegeZuStand_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
