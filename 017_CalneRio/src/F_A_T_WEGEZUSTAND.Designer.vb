@@ -62,7 +62,7 @@ Partial Class F_A_T_WEGEZUSTAND
         Me.rcTabelle.ApplicationButtonImageOptions.Image = CType(resources.GetObject("rcTabelle.ApplicationButtonImageOptions.Image"), System.Drawing.Image)
         Me.rcTabelle.Controller = Me.badcT_WEGEZUSTANDDx
         Me.rcTabelle.ExpandCollapseItem.Id = 0
-        Me.rcTabelle.Images = Me.svgImageLarge
+        Me.rcTabelle.Images = Me.svgImageSmall
         Me.rcTabelle.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcTabelle.ExpandCollapseItem, Me.bbiNeu, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiLoschen, Me.bbiPrintPreview, Me.bbiExport, Me.bbiClose, Me.bbiExportToHTML, Me.bbiExportToXLSX, Me.bbiExportToPDF, Me.bbiExportToText, Me.bbiExportToXLS, Me.bbiexportToRTF, Me.bbiExportToMHT})
         Me.rcTabelle.LargeImages = Me.svgImageLarge
         Me.rcTabelle.Location = New System.Drawing.Point(0, 0)
