@@ -153,11 +153,11 @@ Partial Public Class F_A_T_ZAHLART
                     ' At least one invoice direction must be checked. Exiting here leaves the form
                     ' in edit mode so the user can correct it.
                     If Not uccAusRech.ValueChecked AndAlso Not uccEinRech.ValueChecked Then
-                        C_MssgBox.ucMssgBox($"Feld {uccAusRech.ValueCaption} oder Feld {uccEinRech.ValueCaption} muss ausgefüllt sein.$")
+                        C_MssgBox.ucMssgBox($"Feld {uccAusRech.ValueCaption} oder Feld {uccEinRech.ValueCaption} muss ausgefüllt sein.")
                         Exit Sub
                     End If
                     ' Tag "NEW" marks insert mode. It is set by bbiNeu and cleared by
-                    ' bbiBearbeiten, and the save and both unique checks read it.
+                    ' bbiBearbeiten, save and cancel, and the save and both unique checks read it.
                     If bbiNeu.Tag = "NEW" Then
                         C_Data.Table("wfp_T_ZAHLART_INS",
                             C_Data.ParBindInt32("ID", ucnID.Value),
@@ -208,6 +208,7 @@ Partial Public Class F_A_T_ZAHLART
                         ' cleared.
                         C_Data.ExecuteSQL("UPDATE T_ZAHLART Set STANDART = 0 WHERE ID <> 0" & intNewID & strViewer)
                     End If
+                    bbiNeu.Tag = ""
                     EnableButtons(True)
                     RefreshGrid(intNewID)
                 End If
@@ -246,6 +247,7 @@ Partial Public Class F_A_T_ZAHLART
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
+        bbiNeu.Tag = ""
         gvZahlart_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
