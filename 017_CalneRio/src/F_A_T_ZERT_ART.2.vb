@@ -147,7 +147,7 @@ Partial Public Class F_A_T_ZERT_ART
   Private Sub bbiNeu_ItemClick(sender As System.Object, e As ItemClickEventArgs) Handles bbiNeu.ItemClick
     Call EnableButtons(False)
 
-    ' "NEW" marks insert mode. Save and UniqueKurz read this flag, and Bearbeiten clears it.
+    ' "NEW" marks insert mode. Save and UniqueKurz read this flag, and Bearbeiten, save and cancel clear it.
     bbiNeu.Tag = "NEW" 'Neueintrag
     Call JalviVia.C_Layout.ClearGroupBoxControlsValue(gcZert)
 
@@ -248,6 +248,7 @@ Partial Public Class F_A_T_ZERT_ART
       Call DorlaVex.C_Data.ExecuteSQL("UPDATE T_ZERT_ART SET STANDART = 0 WHERE ID <> " & intID)
     End If
 
+    bbiNeu.Tag = ""
     Call EnableButtons(True)
 
     'Refesh
@@ -287,6 +288,7 @@ Partial Public Class F_A_T_ZERT_ART
 
   Private Sub bbiAbbrechen_ItemClick(sender As System.Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
     ' Reloading from the focused row discards unsaved edits.
+    bbiNeu.Tag = ""
     Call gvZertArt_FocusedRowChanged(Nothing, Nothing)
     ucnID.ValueLock = True
     Call EnableButtons(True)
