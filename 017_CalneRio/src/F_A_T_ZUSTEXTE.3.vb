@@ -164,7 +164,7 @@ Zustext_Label:
                 New Microsoft.Data.SqlClient.SqlParameter("@p_nummer", If(uctNummer.Value = "", CObj(DBNull.Value), CObj(uctNummer.Value))),
                 New Microsoft.Data.SqlClient.SqlParameter("@p_kurz", If(uctKurz.Value = "", CObj(DBNull.Value), CObj(uctKurz.Value))),
                 New Microsoft.Data.SqlClient.SqlParameter("@p_lang", If(uctLang.Value = "", CObj(DBNull.Value), CObj(uctLang.Value))),
-                New Microsoft.Data.SqlClient.SqlParameter("@p_ldnr", If(ucnLDNR.Value = "", CObj(DBNull.Value), CObj(Decimal.Parse(ucnLDNR.Value, System.Globalization.CultureInfo.InvariantCulture)))),
+                New Microsoft.Data.SqlClient.SqlParameter("@p_ldnr", If(ucnLDNR.Value = "", CObj(DBNull.Value), CObj(Decimal.Parse(ucnLDNR.Value, System.Globalization.CultureInfo.CurrentCulture)))),
                 New Microsoft.Data.SqlClient.SqlParameter("@p_acl", If(uchACL.ValueID = "", CObj(DBNull.Value), CObj(CInt(uchACL.ValueID))))}
             ' The literal "0" is prefixed to the ID, so ID 42 becomes "= 042", which SQL Server
             ' reads as 42. Checkbox and module flags are written inline as 1 or 0. SET ID uses the
