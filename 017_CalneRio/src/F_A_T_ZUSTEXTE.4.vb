@@ -33,8 +33,10 @@ Partial Public Class F_A_T_ZUSTEXTE
         End If
     End Sub
     Private Sub lbc_MouseMove(sender As Object, e As MouseEventArgs) Handles lbcTextbausteine.MouseMove
-        If e.Button = MouseButtons.Left AndAlso Not richEditGraphics Is Nothing Then
-            lbcTextbausteine.DoDragDrop(sender, DragDropEffects.Move)
+        If e.Button = MouseButtons.Left AndAlso Not richEditGraphics Is Nothing AndAlso lbcTextbausteine.Items.Count <> 0 AndAlso bbiSpeichern.Enabled = True Then
+            customDragDropTarget = True
+            lbcTextbausteine.DoDragDrop(If(CType(lbcTextbausteine.SelectedItem, String), ""), DragDropEffects.Move)
+            customDragDropTarget = False
         End If
     End Sub
     Private Sub recRich_DragDrop(sender As Object, e As DragEventArgs) Handles recRich.DragDrop
