@@ -180,7 +180,7 @@ Partial Public Class F_Adr_JALVEVIAVersandprofile
                                                  If Not chkTextChange AndAlso comboBoxEdit IsNot Nothing Then
                                                     AddHandler comboBoxEdit.GetDisplayText, Sub(sender1 As Object, e1 As GetDisplayTextEventArgs)
                                                                                                If dic IsNot Nothing AndAlso dic.Count > 0 Then
-                                                                                                  Dim values As String() = e1.DisplayText.Split(", ")
+                                                                                                  Dim values As String() = e1.DisplayText.Split(New String() {", "}, StringSplitOptions.None)
                                                                                                   Dim findCnt As Integer = dic.Count
                                                                                                   ' Any "*" in the text replaces the whole text with
                                                                                                   ' the name stored for "*", so checking "*" with
