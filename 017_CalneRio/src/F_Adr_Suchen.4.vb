@@ -58,11 +58,14 @@ Partial Public Class F_Adr_Suchen
         strFromSuche = GetFrom("ADR", 24, strFromSuche)
         strFromSuche = GetFrom("ADR", 100, strFromSuche)
 
+        Dim blnTmpADR As Boolean = False
+        Try
         If ColorSQL <> "" Then
             ' The temp table exists only for this load and is dropped after the query. ColorSQL
             ' must return one column of distinct IDs, because a duplicate breaks the primary key
             ' and the insert fails.
             C_Data.ExecuteSQL("CREATE TABLE #tmpADR (ID_ADR int PRIMARY KEY)")
+            blnTmpADR = True
             C_Data.ExecuteSQL("INSERT INTO  #tmpADR (ID_ADR)  " & ColorSQL)
             ' A LEFT JOIN keeps every address, and CR.ID_ADR is only non-null for addresses in the
             ' highlight list.
@@ -135,9 +138,11 @@ Partial Public Class F_Adr_Suchen
 
         gcAdresse.DataSource = C_Data.Table(strSql)
 
+        Finally
         ' This drop must come after the query that joins the table. Without it, the CREATE on the
         ' next refresh would meet an existing table.
-        If ColorSQL <> "" Then C_Data.ExecuteSQL("DROP TABLE #tmpADR ")
+        If blnTmpADR Then C_Data.ExecuteSQL("DROP TABLE #tmpADR ")
+        End Try
 
         '---------------------------------------------------------------
         'Define columns
