@@ -126,12 +126,14 @@ Partial Public Class F_Adr_Suchen
         Dim FullTextParameter As String = ""
         Dim InputF As New F_InputBox
 
-        If InputF.Run("", Me.bbiFullTextSearch.Caption, FullTextParameter, "") = False Then Exit Sub
+        Dim bolInputOk As Boolean = InputF.Run("", Me.bbiFullTextSearch.Caption, FullTextParameter, "")
+
+        Call InputF.Dispose()
+
+        If bolInputOk = False Then Exit Sub
 
         ' An empty search term stops here, before any SQL runs.
         If FullTextParameter = "" Then Exit Sub
-
-        Call InputF.Dispose()
 
         If ColorSQL <> "" Then
             ' The table lives only while the full-text query runs. ID_ADR is its primary key, so
