@@ -22,6 +22,7 @@ Public Class F_Adresse
     Private bolIsNewAdr As Boolean = False
 
     Private bolIsEditMode As Boolean = False
+    Private bolLockTaken As Boolean = False
 
     Private ColString As Collection = C_Loc.LoadColString(0, "205,311", "")
 
@@ -51,7 +52,12 @@ Public Class F_Adresse
             ' opens, but read-only.
             If pIdAdrByRef > 0 AndAlso Not C_Lock.LockOn("ID_ADR", pIdAdrByRef) Then
                 pReadOnly = True
+            ElseIf pIdAdrByRef > 0 Then
+                bolLockTaken = True
             End If
+        ElseIf pIdAdrByRef > 0 AndAlso Not pReadOnly Then
+            ' A writable window opened through c_mdiRun.RunF_Adr holds the lock its caller took.
+            bolLockTaken = True
         End If
         ' An id of 0 means a new address. When no action is passed, a new address gets the action
         ' "NEW" and an existing one gets an empty action.
@@ -166,7 +172,8 @@ Public Class F_Adresse
 
 
         ' bolReadOnly holds the rights of the last clicked tab. FormClosing uses it to choose
-        ' between blocking checks and info messages, and to decide whether to release the lock.
+        ' between blocking checks and info messages. The lock is released as well when this
+        ' window holds it (bolLockTaken).
         ' The address tab is read-only if any of its three nodes is.
         Select Case xtcMain.SelectedTabPage.Name
             Case xtpAdresse.Name
@@ -279,9 +286,9 @@ Public Class F_Adresse
     Private Sub F_AdresseN_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
         Handles Me.FormClosing
 
-        ' If the current page was never loaded, this is Nothing and the whole block below is
-        ' skipped. That includes releasing the lock, saving the position and notifying the MDI
-        ' parent.
+        ' If the current page was never loaded, this is Nothing and the edit and address checks
+        ' below are skipped. Releasing the lock, saving the position and notifying the MDI
+        ' parent still run.
         Dim userControl As IAdrTabControls = getUserControl()
 
         If Not userControl Is Nothing Then
@@ -335,6 +342,7 @@ Public Class F_Adresse
                     End If
                 End If
             End If
+        End If
 
             ' Every loaded tab may veto the close. isChange becomes true if any of them reports a
             ' change.
@@ -351,8 +359,8 @@ Public Class F_Adresse
                 End If
             Next
 
-            ' The lock is released only when the last clicked tab was writable.
-            If Not bolReadOnly Then
+            ' The lock is released when the last clicked tab was writable or this form took it.
+            If Not bolReadOnly OrElse bolLockTaken Then
                 C_Lock.LockOff("ID_ADR", IdAdr)
             End If
 
@@ -362,7 +370,6 @@ Public Class F_Adresse
 
             c_mdi.MDIFormClose(Me.Handle, isChange, IdAdr)
 
-        End If
     End Sub
 
     Public Sub OnSaveData(ByVal pIdItem As Integer)
