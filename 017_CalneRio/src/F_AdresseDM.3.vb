@@ -410,7 +410,7 @@ Partial Public Class F_AdresseDM
 
     End Sub
     Private Sub docFHPmail_Maximized(sender As Object, e As EventArgs) Handles docFHPmail.Maximized
-        MaximizedDocumentShow(CType(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document), "Lager")
+        MaximizedDocumentShow(CType(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document), "FHPmail")
     End Sub
 
     Private Sub docFHPmail_Restored(sender As Object, e As EventArgs) Handles docFHPmail.Restored
