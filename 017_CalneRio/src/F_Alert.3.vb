@@ -13,11 +13,12 @@ Partial Public Class F_Alert
 
     Private Sub bbiSpeichern_ItemClick_1(sender As Object, e As ItemClickEventArgs) Handles bbiSpeichern.ItemClick
         If LanviVo.C_Layout.RequiredCheckDX("", grcoMain) Then
-            ' When Global is ticked, any other alert row on the same record blocks saving. The ID
+            ' When Global is ticked, any other global alert row on the same record blocks saving. The ID
             ' <> IdAlert filter keeps an edited alert from matching itself.
             If uccGlobal.ValueChecked AndAlso
                C_Data.Table("SELECT ID FROM ALERT WHERE ID <> " & IdAlert &
-                            " AND ID_" & strTable & IIf(strTable = "USERS", "_LV", "") & " = " & IdKopf).Rows.Count <> 0 Then
+                            " AND ID_" & strTable & IIf(strTable = "USERS", "_LV", "") & " = " & IdKopf &
+                            " AND IST_GLOBAL = 1").Rows.Count <> 0 Then
 
                 C_MssgBox.ucMssgBox("Global existiert bereits.$", ucInformation, "", "")
                 uccGlobal.Focus()
