@@ -819,7 +819,7 @@ Partial Class F_CoordConvert
         Me.ucnGeoPositionLng_G.TabIndex = 3
         Me.ucnGeoPositionLng_G.ValueCaption = "Lng$"
         Me.ucnGeoPositionLng_G.ValueLongVisible = False
-        Me.ucnGeoPositionLng_G.ValueSize = 2
+        Me.ucnGeoPositionLng_G.ValueSize = 3
         '
         'ucnGeoPositionLat_G
         '
