@@ -226,7 +226,7 @@ Partial Public Class F_EUDR
     Private Sub bbiAddPOI_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPOI.ItemClick
         Dim intProducent As Integer
         If gvProducent.FocusedRowHandle >= 0 Then
-            intProducent = gvProducent.GetDataRow(gvProducent.FocusedRowHandle).Item("ID").ToString
+            intProducent = "0" & gvProducent.GetDataRow(gvProducent.FocusedRowHandle).Item("ID").ToString
         End If
 
         ' A value of 0 means no producer row is focused.
@@ -245,7 +245,7 @@ Partial Public Class F_EUDR
     Private Sub bbiAddPolygon_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAddPolygon.ItemClick
         Dim intProducent As Integer
         If gvProducent.FocusedRowHandle >= 0 Then
-            intProducent = gvProducent.GetDataRow(gvProducent.FocusedRowHandle).Item("ID").ToString
+            intProducent = "0" & gvProducent.GetDataRow(gvProducent.FocusedRowHandle).Item("ID").ToString
         End If
 
         If intProducent <= 0 Then
