@@ -103,7 +103,6 @@ Public Class F_EinstellungenFTP
     End Sub
 
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
-        bolChange = False
         RefreshData()
         EnableButtons(True)
     End Sub
@@ -150,14 +149,13 @@ Public Class F_EinstellungenFTP
                 If C_MssgBox.Meldung("SI-GL-27", ucMssgBoxTyp.YesNo, "", "") = MsgBoxResult.Yes Then
 
                     C_WebService.RemoveCertificateCheck()
-                    bolOK = True
 
                     If Not cFTP.CheckAccessFTP(C_SharedData.WindowsTempPath) Then
                         C_MssgBox.Meldung("FE-G1-32{" & cFTP.ErrorFTP & "}", ucMssgBoxTyp.Fehler, "", "")
                         GoTo PrepareExit
                     End If
                 Else
-                    C_WebService.RemoveCertificateCheck()
+                    C_WebService.ResetCertifikateCheck()
                     GoTo PrepareExit
                 End If
 
