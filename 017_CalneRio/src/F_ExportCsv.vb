@@ -344,6 +344,12 @@ Public Class F_ExportCsv
 
         'Bar-Subitem reinigen {bsiModelle}
 
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         ' The first entry has an empty Tag and Name 0, so choosing it clears the column list.
