@@ -329,7 +329,7 @@ Partial Public Class F_GMap
 
 
     Private Sub rpgViewn_CaptionButtonClick(sender As Object, e As RibbonPageGroupEventArgs) Handles rpgView.CaptionButtonClick
-        pmMapType.Dispose()
+        pmMapType.ItemLinks.Clear()
 
         For i = 0 To bsiKartentyp.ItemLinks.Count - 1
             pmMapType.ItemLinks.Add(bsiKartentyp.ItemLinks(i).Item)
@@ -439,21 +439,23 @@ Partial Public Class F_GMap
     Private Sub bbiExportMap_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiExportMap.ItemClick
 
         Try
-            Dim File As New SaveFileDialog
-            File.Filter = "Bitmap|*.bmp|Jpeg|*.jpg|PNG|*.png"
-            File.FileName = "Polter Karte"
+            Using File As New SaveFileDialog
+                File.Filter = "Bitmap|*.bmp|Jpeg|*.jpg|PNG|*.png"
+                File.FileName = "Polter Karte"
 
-            Dim map = MapControl.ToImage
-            Dim res As DialogResult
-            ' ToImage can return Nothing. In that case no file dialog is shown.
-            If map IsNot Nothing Then
-                res = File.ShowDialog()
-                If (res = DialogResult.OK) Then
+                Using map = MapControl.ToImage
+                    Dim res As DialogResult
+                    ' ToImage can return Nothing. In that case no file dialog is shown.
+                    If map IsNot Nothing Then
+                        res = File.ShowDialog()
+                        If (res = DialogResult.OK) Then
 
-                    map.Save(File.FileName)
-                    C_MssgBox.Meldung("IN-GM-04{" + File.FileName + "}", ucMssgBoxTyp.Information, "", "")
-                End If
-            End If
+                            map.Save(File.FileName, If(File.FilterIndex = 1, System.Drawing.Imaging.ImageFormat.Bmp, If(File.FilterIndex = 2, System.Drawing.Imaging.ImageFormat.Jpeg, System.Drawing.Imaging.ImageFormat.Png)))
+                            C_MssgBox.Meldung("IN-GM-04{" + File.FileName + "}", ucMssgBoxTyp.Information, "", "")
+                        End If
+                    End If
+                End Using
+            End Using
 
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GM-01{" & vbNewLine & ex.Message + "}", ucMssgBoxTyp.Critical, "", "")
