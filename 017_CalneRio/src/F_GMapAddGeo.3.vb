@@ -99,7 +99,7 @@ Partial Public Class F_GMapAddGeo
                     If fd.ShowDialog() = DialogResult.OK Then
                         filenameEx = New FileInfo(fd.FileName).FullName
                         Using fs As New FileStream(filenameEx, FileMode.Open, FileAccess.Read)
-                            Dim bImage(fs.Length) As Byte
+                            Dim bImage(fs.Length - 1) As Byte
                             fs.Read(bImage, 0, CInt(fs.Length))
                             Call AddMarkerPictureToMap(pointPosition, bImage)
                             Dim sTooltip As String = ""
