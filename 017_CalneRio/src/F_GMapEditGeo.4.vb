@@ -59,11 +59,12 @@ Partial Public Class F_GMapEditGeo
 
           If openFileDialog.ShowDialog = DialogResult.OK Then
             Dim fi As New IO.FileInfo(openFileDialog.FileName)
-            Dim fs As IO.FileStream =
+            Using fs As IO.FileStream =
                 New IO.FileStream(fi.FullName, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim bytFile(CInt(fs.Length)) As Byte
-            fs.ReadExactly(bytFile, 0, CInt(fs.Length))
-            AddMarkerPictureToMap(pointPosition, bytFile)
+              Dim bytFile(CInt(fs.Length) - 1) As Byte
+              fs.ReadExactly(bytFile, 0, CInt(fs.Length))
+              AddMarkerPictureToMap(pointPosition, bytFile)
+            End Using
           Else
             ' Cancelling the file dialog adds no picture.
             blnFinished = False
