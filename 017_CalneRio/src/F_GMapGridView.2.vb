@@ -115,7 +115,7 @@ Partial Public Class F_GMapGridView
             Return
         End If
         Dim dv As DataView = TryCast(TryCast(sender, GridView).DataSource, DataView)
-        Dim id As Integer = Convert.ToInt32(dv(e.ListSourceRow).Item(varColumName))
+        Dim id As Integer = If(IsDBNull(dv(e.ListSourceRow).Item(varColumName)), 0, Convert.ToInt32(dv(e.ListSourceRow).Item(varColumName)))
         If lFilterPoiIds.Contains(id) = False Then
             e.Visible = False
             e.Handled = True
@@ -148,7 +148,8 @@ Partial Public Class F_GMapGridView
         If gridView.Columns.Item(GetColumNameID) Is Nothing Then Return
         Dim lIds As New List(Of Integer)
         For intRow As Integer = 0 To gridView.DataRowCount - 1
-            lIds.Add(gridView.GetDataRow(intRow).Item(GetColumNameID).ToString)
+            Dim strRowId As String = gridView.GetDataRow(intRow).Item(GetColumNameID).ToString
+            If strRowId <> "" Then lIds.Add(CInt(strRowId))
         Next
         ' Distinct ensures that rows sharing an ID request that ID only once.
         Dim lStrIds As List(Of String) = lIds.Distinct.Select(Function(s) s.ToString()).ToList
