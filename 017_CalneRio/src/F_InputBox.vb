@@ -49,8 +49,8 @@ Public Class F_InputBox
     End Sub
 
     Private Sub bOK_Click(sender As Object, e As EventArgs) Handles bOK.Click
-        ' Reset on every click, because a failed code check below leaves the button at None and it
-        ' would otherwise never close the dialog.
+        ' Reset on every click so the button always closes the dialog with OK; a failed code check
+        ' below holds the dialog open for that click only.
         bOK.DialogResult = DialogResult.OK
 
         If formatText = "SI-HE-15" Then
@@ -58,7 +58,7 @@ Public Class F_InputBox
             If txtEdit.Text <> (Today.Year + Today.Month + Today.Day).ToString Then
                 LanviVo.C_MssgBox.Meldung("FE-GL-36", LanviVo.ucMssgBoxTyp.Error)
                 ' None keeps the dialog open so the user can retry.
-                bOK.DialogResult = DialogResult.None
+                Me.DialogResult = DialogResult.None
                 txtEdit.Focus()
             End If
         End If
