@@ -18,8 +18,8 @@ Public Class F_LocControls
         ' MAX+1 proposes the next free ID, and ISNULL makes an empty table start at 1 (for
         ' example, a highest ID of 41 gives 42).
         ID_S = C_Data.Table("select isnull(MAX(ID),0) + 1 from  STRINGS").Rows(0)(0)
-        ' Only rows with a FORM_NAME count towards the next control ID.
-        ID_C = C_Data.Table("select isnull(MAX(ID),0) + 1 from  CONTROLS where FORM_NAME IS NOT NULL").Rows(0)(0)
+        ' All rows count towards the next control ID.
+        ID_C = C_Data.Table("select isnull(MAX(ID),0) + 1 from  CONTROLS").Rows(0)(0)
         ucnStringID.Value = ID_S
         ucnControlID.Value = ID_C
 
@@ -28,7 +28,7 @@ Public Class F_LocControls
     End Sub
 
     Private Sub GenSQL()
-        Dim str = String.Format("INSERT [dbo].[STRINGS] ([ID], [STRING_FIX_DE],ID_T_STRINGS_TYP) values ({0}, N'{1}',{2})", ucnStringID.Value, uctString.Value, uchStringTyp.ValueID)
+        Dim str = String.Format("INSERT [dbo].[STRINGS] ([ID], [STRING_FIX_DE],ID_T_STRINGS_TYP) values ({0}, N'{1}',{2})", ucnStringID.Value, Convert.ToString(uctString.Value).Replace("'", "''"), uchStringTyp.ValueID)
         meString.Text = str
 
         Dim strC = String.Format("INSERT INTO CONTROLS ( ID, FORM_NAME,CONTROL,ID_STRINGS) VALUES ( {0},N'{1}',N'{2}',{3})", ucnControlID.Value, strForm, strControl, ucnStringID.Value)
