@@ -53,7 +53,8 @@ Public Class F_MessageAufgabeChat
                             M.TEXT,
                             M.DATUM AS DATUM_MESSAGE,
                             M.ID_MESSAGE_REPLY,
-                            MU.DATUM_READ,
+                            (SELECT MIN(MR.DATUM_READ) FROM MESSAGE_USERS MR
+                                WHERE MR.ID_MESSAGE = M.ID AND MR.ID_USERS <> M.ID_USERS) AS DATUM_READ,
                             MU.ID_USERS AS USERS_MESSAGE_ID,
         	                UM.KURZ AS USERS_MESSAGE_NAME 
                         FROM AUFGABE_MESSAGE AM
@@ -73,8 +74,8 @@ Public Class F_MessageAufgabeChat
       Dim userName = If(IsDBNull(row("USERS_CREATE_NAME")), "Benutzer", row("USERS_CREATE_NAME").ToString())
       Dim messageText = If(IsDBNull(row("TEXT")), "", row("TEXT").ToString())
       Dim sentDate = CDate(row("DATUM_MESSAGE")).ToString("dd.MM.yyyy HH:mm")
-      ' MESSAGE_USERS is joined only for the current user. A missing row or an empty read date
-      ' gives no read-status line.
+      ' The read date is the earliest one among the recipients' MESSAGE_USERS rows. No recipient
+      ' read date gives no read-status line.
       Dim isRead = Not IsDBNull(row("DATUM_READ"))
 
       ' Escape HTML characters in message text to prevent XSS
