@@ -11,9 +11,17 @@ Public Class F_MessageNew
 
     Private ColString As Collection
     Private bolOk As Boolean = False
+    Private fntRegular As Font = Nothing
+    Private fntBold As Font = Nothing
 
     Private Sub F_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         C_Position.SaveFormDX(Me)
+    End Sub
+    Private Sub F_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If fntRegular IsNot Nothing Then fntRegular.Dispose()
+        If fntBold IsNot Nothing Then fntBold.Dispose()
+        fntRegular = Nothing
+        fntBold = Nothing
     End Sub
     Public Function Run() As Boolean
         ' Reset so a repeated Run returns False unless a message is sent.
@@ -267,7 +275,9 @@ Public Class F_MessageNew
 
     End Function
     Private Sub tl_NodeCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tlUser.NodeCellStyle, tlACL.NodeCellStyle
-        e.Appearance.Font = New Font(e.Appearance.Font, IIf(e.Node.Checked, FontStyle.Bold, FontStyle.Regular))
+        If fntRegular Is Nothing Then fntRegular = New Font(e.Appearance.Font, FontStyle.Regular)
+        If fntBold Is Nothing Then fntBold = New Font(e.Appearance.Font, FontStyle.Bold)
+        e.Appearance.Font = If(e.Node.Checked, fntBold, fntRegular)
 
     End Sub
 
