@@ -69,9 +69,10 @@ Public Class F_MessageReplay
 
         ElseIf Object.Equals(e.ElementId, "btnOK") OrElse e.ParentHasId("btnOK") Then
             'Aktion OK
-            If meText.Text <> "" Then C_Message.ReplayMessage(meText.Text, item.ID)
-
-            bolChange = True
+            If meText.Text <> "" Then
+                C_Message.ReplayMessage(meText.Text, item.ID)
+                bolChange = True
+            End If
             Close()
         End If
     End Sub
