@@ -214,6 +214,7 @@ Partial Public Class F_ModelsDX
             If Not F_InputBox.Run("",
                     ColString("221") & ":",
                     strInput, "") OrElse strInput = "" Then
+                F_InputBox.Dispose()
                 Exit Sub
             End If
 
