@@ -122,7 +122,7 @@ Partial Public Class F_ModelsDX
     End Function
 
     Private Function IsQuasatorGrid() As Boolean
-        Return Mid(strRelation, 1, 9) = "F_QUASATOR"
+        Return Mid(strRelation, 1, 10) = "F_QUASATOR"
     End Function
 
     Private Function IsImport() As Boolean
@@ -190,7 +190,7 @@ Partial Public Class F_ModelsDX
         ' Re-prompts until the key fits the 20-character column. Cancel leaves the model
         ' unchanged.
         Do
-            If Not frmText.Run("", bbiKU_UID.Caption & ":", strOutput, "") Then Exit Sub
+            If Not frmText.Run("", bbiKU_UID.Caption & ":", strOutput, "") Then frmText.Dispose() : Exit Sub
             If Len(strOutput) <= 20 Then
                 Exit Do
             Else
@@ -233,9 +233,9 @@ Partial Public Class F_ModelsDX
 
         Dim frmText As New F_InputBox
         Do
-            If Not frmText.Run("", ColString("221") & ":", strOutput, "", 40) Then Exit Sub
+            If Not frmText.Run("", ColString("221") & ":", strOutput, "", 40) Then frmText.Dispose() : Exit Sub
             ' An empty name cancels the rename instead of being saved.
-            If strOutput = "" Then Exit Sub
+            If strOutput = "" Then frmText.Dispose() : Exit Sub
             If Len(strOutput) <= 40 Then
                 Exit Do
             Else
