@@ -79,7 +79,11 @@ Partial Public Class F_OutlookImport
                         Continue For
                     End If
                 Catch ex As Exception
-                    strError = strError & IIf(strError = "", "", vbCrLf & vbCrLf) & "Outlook datensatz reading Fehler$: " & vbCrLf & "Subject: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).Subject & vbCrLf & "Recived Time: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).ReceivedTime & vbCrLf & "EntryID: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).EntryID & vbCrLf & "Parent: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).Parent.Name & vbCrLf & ex.ToString
+                    Try
+                        strError = strError & IIf(strError = "", "", vbCrLf & vbCrLf) & "Outlook datensatz reading Fehler$: " & vbCrLf & "Subject: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).Subject & vbCrLf & "Recived Time: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).ReceivedTime & vbCrLf & "EntryID: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).EntryID & vbCrLf & "Parent: " & CType(oItem.Item(x), Microsoft.Office.Interop.Outlook.MailItem).Parent.Name & vbCrLf & ex.ToString
+                    Catch ex2 As Exception
+                        strError = strError & IIf(strError = "", "", vbCrLf & vbCrLf) & "Outlook datensatz reading Fehler$: " & vbCrLf & ex.ToString
+                    End Try
 
                     Continue For
                 End Try
@@ -272,6 +276,7 @@ Partial Public Class F_OutlookImport
                     End If
 
                 Next
+                bbiImport.Tag = cntSelect
             End If
         Else
             For x As Integer = 0 To gvEmail.DataRowCount - 1
@@ -329,11 +334,10 @@ Partial Public Class F_OutlookImport
                     If pFolder.Folders(xD).Folders.Count <> 0 Then
                         Dim n_r As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
                         n_r = tlOutlook.AppendNode(New Object() {pFolder.Folders(xD).Name}, pNode)
-                        pTag = pTag & "_" & pFolder.Folders(xD).Name
-                        n_r.Tag = pTag
+                        n_r.Tag = pTag & "_" & pFolder.Folders(xD).Name
                         alNode.Add(n_r.Tag)
                         alOutlook.Add(pFolder.Folders(xD))
-                        GetSubFolder(pFolder.Folders(xD), n_r, pTag)
+                        GetSubFolder(pFolder.Folders(xD), n_r, CStr(n_r.Tag))
                     Else
                         Dim n_r As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
                         n_r = tlOutlook.AppendNode(New Object() {pFolder.Folders(xD).Name}, pNode)
