@@ -114,6 +114,10 @@ Partial Public Class F_PreviewRow
 
         _old_pos = 0
 
+        If ar.Count = 0 AndAlso strPREVIEWROW_FORMAT <> "" Then
+            Call Me.recRich.Document.InsertText(Me.recRich.Document.CaretPosition, strPREVIEWROW_FORMAT)
+        End If
+
         For i As Integer = 0 To ar.Count - 1
 
             Dim p1 As Object = ar(i)(0)
@@ -135,8 +139,8 @@ Partial Public Class F_PreviewRow
             AddFields(_val, If(typ = "v", 1, 2), Me.recRich.Document.CaretPosition)
 
             _old_pos = p2
-            ' Text after the last token is added only on the final pass, so a stored format with
-            ' no tokens at all leaves the editor empty.
+            ' Text after the last token is added only on the final pass; a stored format with
+            ' no tokens at all is inserted whole before this loop.
             If i = ar.Count - 1 Then
                 Dim _tmp_1 As String = strPREVIEWROW_FORMAT.Substring(p2)
                 If (_tmp_1 <> "") Then
