@@ -11,8 +11,9 @@ Partial Public Class F_PreviewRow
 #Region "Handels"
 
     Private Sub lbc_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lbcTextbausteine.MouseMove
-        If e.Button = MouseButtons.Left AndAlso richEditGraphics IsNot Nothing Then
-            lbcTextbausteine.DoDragDrop(sender, DragDropEffects.Copy)
+        If e.Button = MouseButtons.Left AndAlso richEditGraphics IsNot Nothing AndAlso lbcTextbausteine.SelectedIndex >= 0 Then
+            Dim aDragItem As MyList = lbcTextbausteine.Items(lbcTextbausteine.SelectedIndex)
+            lbcTextbausteine.DoDragDrop(CStr(aDragItem.ID), DragDropEffects.Copy)
         End If
     End Sub
 
@@ -41,8 +42,10 @@ Partial Public Class F_PreviewRow
 
         If Me.customDragDropTarget Then
             ' Prefixing "0" turns empty data into 0 instead of an error. For example, "12" becomes
-            ' "012", which is 12. Non-numeric data still throws.
-            Dim labelText As String = CInt("0" & e.Data.GetData(DataFormats.StringFormat))
+            ' "012", which is 12. Non-numeric data is ignored.
+            Dim droppedId As Integer
+            If Not Integer.TryParse("0" & CStr(e.Data.GetData(DataFormats.StringFormat)), droppedId) Then Return
+            Dim labelText As String = CStr(droppedId)
 
             AddFields(labelText, If(cbAddCaption.Checked, 0, 1))
             recRich.CreateCommand(RichEditCommandId.ShowAllFieldResults).Execute()
