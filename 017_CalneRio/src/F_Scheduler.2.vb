@@ -26,10 +26,13 @@ Partial Public Class F_Scheduler
         ' Rows that fail to save are skipped rather than stopping the batch, so one bad row does
         ' not block saving the others.
         AppointmentDataAdapter.ContinueUpdateOnError = True
-        AppointmentDataAdapter.Fill(DXSchedulerDataset, "Appointments")
-        ResourceDataAdapter = New SqlDataAdapter(SqlSelectCommand2, DXSchedulerConn)
-        ResourceDataAdapter.Fill(DXSchedulerDataset, "Resources")
-        DXSchedulerConn.Close()
+        Try
+            AppointmentDataAdapter.Fill(DXSchedulerDataset, "Appointments")
+            ResourceDataAdapter = New SqlDataAdapter(SqlSelectCommand2, DXSchedulerConn)
+            ResourceDataAdapter.Fill(DXSchedulerDataset, "Resources")
+        Finally
+            DXSchedulerConn.Close()
+        End Try
         C_Scheduler.MapAppointmentData(SchedulerStorage1)
         C_Scheduler.MapResourceData(SchedulerStorage1)
 
@@ -55,7 +58,7 @@ Partial Public Class F_Scheduler
             Dim result As Integer = 0
 
             ' Retrieve the value of an auto-increment field in the parent table.
-            Using cmd = New SqlCommand("SELECT IDENT_CURRENT('SCH_APPOINTMENTS')", DXSchedulerConn)
+            Using cmd = New SqlCommand("SELECT @@IDENTITY", DXSchedulerConn)
                 result = Convert.ToInt32(cmd.ExecuteScalar())
             End Using
             e.Row("ID") = result
@@ -65,7 +68,7 @@ Partial Public Class F_Scheduler
 
     Private Sub OnApptChanged(sender As Object, e As PersistentObjectsEventArgs)
         AppointmentDataAdapter.Update(DXSchedulerDataset.Tables("Appointments"))
-        DXSchedulerDataset.AcceptChanges()
+        If Not DXSchedulerDataset.HasErrors Then DXSchedulerDataset.AcceptChanges()
 
         If e.Objects.Count > 0 And bolUpdate Then
             For i As Integer = 0 To e.Objects.Count - 1
@@ -108,7 +111,7 @@ Partial Public Class F_Scheduler
     End Sub
     Private Sub OnApptInserted(sender As Object, e As PersistentObjectsEventArgs)
         AppointmentDataAdapter.Update(DXSchedulerDataset.Tables("Appointments"))
-        DXSchedulerDataset.AcceptChanges()
+        If Not DXSchedulerDataset.HasErrors Then DXSchedulerDataset.AcceptChanges()
 
         If e.Objects.Count > 0 And bolUpdate Then
             For i As Integer = 0 To e.Objects.Count - 1
@@ -135,13 +138,15 @@ Partial Public Class F_Scheduler
     End Sub
     Private Sub OnApptDeleted(sender As Object, e As PersistentObjectsEventArgs)
         Dim strIdSchAppointments As String
-        ' Only the first deleted object's ID is used. Its ACL and user links are removed before
-        ' the appointment row is deleted.
-        strIdSchAppointments = CType(e.Objects(0), Appointment).Id
-        C_Data.ExecuteSQL(" DELETE FROM SCH_APPOINTMENTS_ACL WHERE ID_SCH_APPOINTMENTS= 0" & strIdSchAppointments)
-        C_Data.ExecuteSQL(" DELETE FROM SCH_APPOINTMENTS_USERS WHERE ID_SCH_APPOINTMENTS= 0" & strIdSchAppointments)
+        ' Each deleted object's ACL and user links are removed before the appointment rows are
+        ' deleted.
+        For i As Integer = 0 To e.Objects.Count - 1
+            strIdSchAppointments = CType(e.Objects(i), Appointment).Id
+            C_Data.ExecuteSQL(" DELETE FROM SCH_APPOINTMENTS_ACL WHERE ID_SCH_APPOINTMENTS= 0" & strIdSchAppointments)
+            C_Data.ExecuteSQL(" DELETE FROM SCH_APPOINTMENTS_USERS WHERE ID_SCH_APPOINTMENTS= 0" & strIdSchAppointments)
+        Next
         AppointmentDataAdapter.Update(DXSchedulerDataset.Tables("Appointments"))
-        DXSchedulerDataset.AcceptChanges()
+        If Not DXSchedulerDataset.HasErrors Then DXSchedulerDataset.AcceptChanges()
     End Sub
     Private Sub OnReminderAlert(sender As Object, e As ReminderBaseEventArgs)
         bolUpdate = False
@@ -182,7 +187,7 @@ Partial Public Class F_Scheduler
             If dtDaten.Rows.Count > 0 Then
                 e.Appointment.Subject = dtDaten.Rows(0)("BETREFF").ToString
                 e.Appointment.Description = dtDaten.Rows(0)("NOTIZ").ToString
-                e.Appointment.Start = dtDaten.Rows(0)("TIME_FROM").ToString
+                e.Appointment.Start = If(dtDaten.Rows(0)("TIME_FROM").ToString <> "", CDate(dtDaten.Rows(0)("TIME_FROM").ToString), Date.Now)
                 If strModul = "ADR_JOURNAL" Then
                     ' Each source journal gets its own label key and keeps its journal ID in a
                     ' custom field.
@@ -219,7 +224,7 @@ Partial Public Class F_Scheduler
                     ' Values passed in strFields override subject, description and times read from
                     ' the journal row.
                     e.Appointment.Subject = arr(5)
-                    e.Appointment.Description = arr(6)
+                    If arr.Length > 6 Then e.Appointment.Description = arr(6)
                     tmeStart = CDate(arr(1) & " " & arr(2))  ' ARR(1) = DateFrom arr(2) = DateimeFrom'
                     e.Appointment.Start = tmeStart
                     If Not arr(3) = "" Then ' ARR(3)= DateTo arr(4) = DateimeTo '
