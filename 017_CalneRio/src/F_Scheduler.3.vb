@@ -132,7 +132,7 @@ Partial Public Class F_Scheduler
             ' LTrim removes the blank after each comma in the checked list's value.
             Dim word2() As String = Split(strACL, ",")
             For i As Integer = 0 To word2.Length - 1
-                If apt.CustomFields.Item("ID_ACLs").ToString.Contains(LTrim(word2(i))) Then
+                If apt.CustomFields.Item("ID_ACLs") IsNot Nothing AndAlso System.Text.RegularExpressions.Regex.IsMatch(apt.CustomFields.Item("ID_ACLs").ToString, "(^|\D)" & System.Text.RegularExpressions.Regex.Escape(LTrim(word2(i))) & "(\D|$)") Then
                     bolACL = False
                     Exit For
                 End If
