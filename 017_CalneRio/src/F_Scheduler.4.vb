@@ -190,6 +190,9 @@ Partial Public Class F_Scheduler
         Try
             synchronizer.Synchronize()
         Catch ex As System.Data.ConstraintException
+            AddToLog(ex.Message)
+            SplashScreenManager.CloseForm(False)
+            C_MssgBox.ucMssgBox("Outlook Import" & Chr(13) & Chr(10) & ex.ToString, ucMssgBoxTyp.MB_ExclamationCritical, "", "")
             Exit Sub
         Catch ex As Exception
             ' The wait form is closed before the message box so the box is not hidden behind it.
