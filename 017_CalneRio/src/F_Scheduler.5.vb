@@ -263,7 +263,7 @@ Partial Public Class F_Scheduler
                 pcSync.Visible = True
                 Dim p As New Size
                 p.Width = SchedulerControl1.Location.X
-                p.Height = pcSync.Height + pcSync.Location.X + 5
+                p.Height = pcSync.Height + pcSync.Location.Y + 5
 
                 SchedulerControl1.Location = p
                 SchedulerControl1.Height = DateNavigator1.Height - pcSync.Height
