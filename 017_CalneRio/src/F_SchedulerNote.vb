@@ -57,7 +57,9 @@ Public Class F_SchedulerNote
         uccPrivate.ValueChecked = CType(IIf(CType(IIf(IsDBNull(pAppointment.CustomFields.Item("PRIVATE")), False, pAppointment.CustomFields.Item("PRIVATE")), Boolean), 1, 0), Boolean)
         ' Called explicitly so the private rules (both ACL flags on and locked) are applied to the
         ' loaded values.
-        uccPrivate_ValueChanged()
+        If uccPrivate.ValueChecked Then
+            uccPrivate_ValueChanged()
+        End If
 
         If uccPrivate.ValueChecked Then
             uccAclDown.ValueLock = True
@@ -294,6 +296,7 @@ Public Class F_SchedulerNote
             sbUsersDel.Enabled = False
             sbAclDel.Enabled = False
             sbAclAll.Enabled = False
+            strID_ACL = ""
             gcUsers.Text = gcUsers.Tag & ": "
             For i As Integer = 0 To rpclUsers.ResourcesCheckedListBoxControl.Items.Count - 1
                 If rpclUsers.ResourcesCheckedListBoxControl.Items.Item(i).Value.ToString <> ID_User Then
@@ -329,6 +332,7 @@ Public Class F_SchedulerNote
                 rpclACL.ResourcesCheckedListBoxControl.Items.Item(i).CheckState = CheckState.Unchecked
             Next
             gcACL.Text = "ACL: "
+            strID_ACL = ""
             Dim strAcl As String = ""
             strID_USERS = ""
 
@@ -438,6 +442,7 @@ Public Class F_SchedulerNote
             rpclACL.ResourcesCheckedListBoxControl.Items.Item(i).CheckState = CheckState.Unchecked
         Next
         gcACL.Text = "ACL: "
+        strID_ACL = ""
         strID_USERS = ""
         ' With no ACL checked and the ACL list enabled, the user list shows the users of the
         ' current ACL.
