@@ -52,6 +52,7 @@ Partial Public Class F_Selection
 
         If pOnlyRead Then
             rpgModelle.Visible = False
+            bsiModelle.Name = 0
         Else
             rpgModelle.Visible = True
             Call LoadModelle()
@@ -272,6 +273,7 @@ Partial Public Class F_Selection
     End Function
 
     Private Sub cbeOperator_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbeOperator.SelectedIndexChanged
+        If cbeOperator.SelectedIndex = -1 Then Exit Sub
         Select Case cbeOperator.Properties.Items(cbeOperator.SelectedIndex).ID
             Case 9, 10 ' ist Null - ist nicht Null
                 teWert.Text = ""
