@@ -156,7 +156,7 @@ Partial Public Class F_Selection
 
         If lbcCriteria.Items.Count = 0 Then
         Else
-            If lbcCriteria.SelectedIndices(0) = 0 Then
+            If idx = 0 Then
             ElseIf row IsNot Nothing Then
                 ' The same object is removed and reinserted one place higher. It is reselected
                 ' because removing it drops the selection.
@@ -243,6 +243,7 @@ Partial Public Class F_Selection
             mModel = New F_ModelsDX
             mModel.Run(strRelation, strBufferTag, intModelID, Nothing)
             bolModelSaved = CType(mModel.IsModelSaved, Boolean)
+            mModel.Dispose()
 
             ' The model menu is reloaded before the bar is matched, so a model just saved can be
             ' found by its ID.
@@ -316,8 +317,12 @@ Partial Public Class F_Selection
             bsiModelle.Caption = ColString("1277") 'ComboBox.Text 
             bsiModelle.Tag = FormulaKey()        'ComboBox.Name
             bsiModelle.Name = -1                  'ComboBox.ID
-            For i As Integer = lbcCriteria.SelectedItems.Count - 1 To 0 Step -1
-                lbcCriteria.Items(lbcCriteria.SelectedIndices(0)) = New MyList(FormulaText(), 0, FormulaKey())
+            Dim selIdx(lbcCriteria.SelectedIndices.Count - 1) As Integer
+            For k As Integer = 0 To lbcCriteria.SelectedIndices.Count - 1
+                selIdx(k) = lbcCriteria.SelectedIndices(k)
+            Next
+            For i As Integer = selIdx.Length - 1 To 0 Step -1
+                lbcCriteria.Items(selIdx(i)) = New MyList(FormulaText(), 0, FormulaKey())
             Next
         End If
     End Sub
