@@ -119,8 +119,9 @@ Public Class F_Selection_Fields
 
         If tlFields.Selection.Count = 0 Then Exit Sub
 
-        ' Only children of group nodes are checked, and only the first selected one is kept. The
-        ' form still closes with OK when nothing is collected, since bOk carries DialogResult.OK.
+        ' Children of group nodes and ungrouped root fields are checked, and only the first selected
+        ' one is kept. The form still closes with OK when nothing is collected, since bOk carries
+        ' DialogResult.OK.
         For i = 0 To tlFields.Nodes.Count - 1
             If tlFields.Nodes(i).HasChildren Then
                 For j = 0 To tlFields.Nodes(i).Nodes.Count - 1
@@ -129,6 +130,9 @@ Public Class F_Selection_Fields
                         Exit Sub
                     End If
                 Next
+            ElseIf tlFields.Nodes(i).Selected Then
+                arlID.Add({tlFields.Nodes(i).Tag, tlFields.Nodes(i)(0)})
+                Exit Sub
             End If
         Next
 
