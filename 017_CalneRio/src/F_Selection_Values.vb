@@ -48,7 +48,7 @@ Public Class F_Selection_Values
             Dim arrValues() As String
             arrValues = Split(pValues, ",")
             For i As Integer = 0 To arrValues.Length - 1
-                Dim index As Integer = lcValues.FindString(arrValues(i))
+                Dim index As Integer = lcValues.Items.IndexOf(arrValues(i))
 
                 If index >= 0 Then
                     lcValues.SetSelected(CInt(index), True)
