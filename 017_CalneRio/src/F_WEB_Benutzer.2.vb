@@ -98,7 +98,7 @@ Partial Public Class F_WEB_Benutzer
 
         C_Selection.MainFromWhere("ADR_HELP", F_MainFrom, F_Where, C_SharedData.ID_ACL)
         If IsADR Then
-            F_Where &= If(F_Where = "", "", " AND ADR.ID IN (0" & Trim(IDs_Item) & ") ")
+            F_Where &= If(F_Where = "", "", " AND ") & "ADR.ID IN (0" & Trim(IDs_Item) & ") "
         End If
         C_Comm.uchSQL(uchAdr, "SELECT DISTINCT ADR.ID, ADR.NUMMER, ADR.KURZBEZEICHNUNG FROM " & F_MainFrom & IIf(F_Where = "", "", " WHERE " & F_Where))
     End Sub
