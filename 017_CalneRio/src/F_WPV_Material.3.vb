@@ -188,6 +188,7 @@ Partial Public Class F_WPV_Material
 
         'Formular refreshen:
         RefreshGrid(lngID)
+        bbiNeu.Tag = ""
         bolChange = True 'wegen Druckdialog
 
         'Action-Buttons aktivieren/deaktivieren:
