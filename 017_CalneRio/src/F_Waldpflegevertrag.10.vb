@@ -32,6 +32,8 @@ Partial Public Class F_Waldpflegevertrag
                 ExecuteSQL("wfp_WPV_PLAN_T_QUASATOR_DEL", ParBindInt32("ID_WO", ID_WO), ParBindInt32("ID_PLAN", ID_PLAN), ParBindInt32("ID_USERS", ID_User))
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.Information)
+                RefreshPlanung(ID_PLAN)
+                Exit Sub
             End Try
 
             RefreshPlanung(ID_PLAN)
@@ -170,7 +172,14 @@ Partial Public Class F_Waldpflegevertrag
 #Region "Ausdruck"
 
     Private Sub InitReportList()
+        Dim oldItems(pmReport.ItemLinks.Count - 1) As DevExpress.XtraBars.BarItem
+        For i As Integer = 0 To pmReport.ItemLinks.Count - 1
+            oldItems(i) = pmReport.ItemLinks(i).Item
+        Next
         pmReport.ItemLinks.Clear()
+        For Each itm As DevExpress.XtraBars.BarItem In oldItems
+            itm.Dispose()
+        Next
 
         If Not GetCustomReportsReports("WPV01") Then
             AddDefReports("WPV01-Waldpflegevertrag", "WPV01")
