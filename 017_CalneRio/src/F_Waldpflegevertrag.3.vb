@@ -129,10 +129,10 @@ Partial Public Class F_Waldpflegevertrag
                         .Columns(i).Caption = uchEinheit.ValueCaption
                     Case "MENGE_PLAN"
                         .Columns(i).Caption = ucnMengePlan.ValueCaption
-                        to_string("", "0.00")
+                        gvColumnFormat(.Columns(i), "0.00")
                     Case "MENGE_IST"
                         .Columns(i).Caption = ucnMengeIst.ValueCaption
-                        to_string("", "0.00")
+                        gvColumnFormat(.Columns(i), "0.00")
                     Case "HEKTAR"
                         .Columns(i).Caption = ucnHektar.ValueCaption
                         ' Four decimals; 1.5 shows as 1.5000.
