@@ -206,11 +206,11 @@ Partial Public Class F_Waldpflegevertrag
 
             ' The times are compared as text to the second, so a change within the same second as
             ' the opening is not detected. The user is asked only when the file changed and still
-            ' exists, and only WPV_DOCUMENT entries are written back.
+            ' exists and is a WPV_DOCUMENT entry, and only those entries are written back.
             If CalbeTra.c_format.to_string(fiStart.LastWriteTime, "dd.MM.yyyy HH:mm:ss") <> alOpenFile(intI)(1) _
                         AndAlso File.Exists(alOpenFile(intI)(0)) _
-                        AndAlso LanviVo.C_MssgBox.Meldung("SI-GL-06{" & fiStart.Name & "}", ucMssgBoxTyp.Question, "", "") = MsgBoxResult.Yes _
-                        AndAlso alOpenFile(intI)(3) = "WPV_DOCUMENT" Then
+                        AndAlso alOpenFile(intI)(3) = "WPV_DOCUMENT" _
+                        AndAlso LanviVo.C_MssgBox.Meldung("SI-GL-06{" & fiStart.Name & "}", ucMssgBoxTyp.Question, "", "") = MsgBoxResult.Yes Then
 
                 '--- Save changed document ---
                 stream = New FileStream(alOpenFile(intI)(0), FileMode.Open, FileAccess.Read)
