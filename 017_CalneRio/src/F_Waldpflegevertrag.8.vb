@@ -355,9 +355,9 @@ Partial Public Class F_Waldpflegevertrag
                     ' Each row becomes a literal SELECT, e.g. "SELECT 17,NULL,3,5,42,8,'WPF_PL'",
                     ' and all of them are joined with UNION ALL into one INSERT. SetHerkunft
                     ' queries the database for every row.
-                    sqlSTr(r) = $"SELECT {.Rows(r)("ID")},{"NULL"},{C_SharedData.ID_User},{C_SharedData.ID_ACL},{uchWaldbesitzer.ValueID},{Id_Wpv},'{SetHerkunft(.Rows(r)("ID"), "WO")}'"
+                    sqlSTr(r) = $"SELECT {.Rows(r)("ID")},{"NULL"},{C_SharedData.ID_User},{C_SharedData.ID_ACL},{If(uchWaldbesitzer.ValueID = "", "NULL", uchWaldbesitzer.ValueID)},{Id_Wpv},'{SetHerkunft(.Rows(r)("ID"), "WO")}'"
                 Else
-                    sqlSTr(r) = $"SELECT {"NULL"},{.Rows(r)("ID")},{C_SharedData.ID_User},{C_SharedData.ID_ACL},{uchWaldbesitzer.ValueID},{Id_Wpv},'{SetHerkunft(.Rows(r)("ID"), "GEM")}'"
+                    sqlSTr(r) = $"SELECT {"NULL"},{.Rows(r)("ID")},{C_SharedData.ID_User},{C_SharedData.ID_ACL},{If(uchWaldbesitzer.ValueID = "", "NULL", uchWaldbesitzer.ValueID)},{Id_Wpv},'{SetHerkunft(.Rows(r)("ID"), "GEM")}'"
                 End If
             Next
 
