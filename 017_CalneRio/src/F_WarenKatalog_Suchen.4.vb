@@ -120,7 +120,7 @@ Partial Public Class F_WarenKatalog_Suchen
             If rowHandle <> Integer.MinValue Then
                 gvWaren.FocusedRowHandle = rowHandle
                 gvWaren.SelectRow(rowHandle)
-                If UBound(arrId) = 1 Then
+                If UBound(arrId) = 0 Then
                     gvWaren.TopRowIndex = rowHandle
                     gvWaren.FocusedRowHandle = rowHandle
                 End If
