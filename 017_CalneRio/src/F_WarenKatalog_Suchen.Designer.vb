@@ -461,9 +461,9 @@ Partial Class F_WarenKatalog_Suchen
         '
         'bbiGridFilterClear
         '
-        Me.bbiGridFilterClear.Caption = "deletetable"
+        Me.bbiGridFilterClear.Caption = "Schnellfilter löschen$"
         Me.bbiGridFilterClear.Id = 19
-        Me.bbiGridFilterClear.ImageOptions.ImageKey = "Schnellfilter löschen$"
+        Me.bbiGridFilterClear.ImageOptions.ImageKey = "deletetable"
         Me.bbiGridFilterClear.ImageOptions.LargeImageKey = "deletetable"
         Me.bbiGridFilterClear.Name = "bbiGridFilterClear"
         '
