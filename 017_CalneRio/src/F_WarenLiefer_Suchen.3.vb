@@ -62,7 +62,7 @@ Partial Public Class F_WarenLiefer_Suchen
                             " LW.MENGE LW_MENGE," &
                             "T_ME_WAREN.KURZ LW_T_ME_WAREN_KURZ " &
                             " FROM LIEFERSCHEIN  INNER JOIN dbo.LIEFERSCHEIN_WAREN LW ON LIEFERSCHEIN.ID = LW.ID_LIEFERSCHEIN  INNER JOIN dbo.WARENKATALOG  ON LW.ID_WARENKATALOG_NUR_INFO = WARENKATALOG.ID" &
-                            " LEFT JOIN ACL ON ACL.ID = WARENKATALOG.ID_ACL_ORG " &
+                            " LEFT JOIN ACL ON ACL.ID = WARENKATALOG.ID_ACL " &
                             " LEFT JOIN T_ME ON T_ME.ID = WARENKATALOG.ID_T_ME " &
                             " LEFT JOIN T_WAREN_GR ON T_WAREN_GR.ID = WARENKATALOG.ID_T_WAREN_GR " &
                             " LEFT JOIN ACL ACL_ORG ON LIEFERSCHEIN.ID_ACL_ORG = ACL_ORG.ID " &
