@@ -219,6 +219,7 @@ Partial Public Class F_Waren_Suchen
         If frm.Run("", Me.bbiFullTextSearch.Caption, strSearch, "") Then
             ' An empty search term leaves the previous search result and highlighting as they are.
             If strSearch = "" Then
+                frm.Dispose()
                 Exit Sub
             End If
 
@@ -234,6 +235,8 @@ Partial Public Class F_Waren_Suchen
             ' grid refresh. RefreshData repaints the rows through gvWaren_RowStyle.
             dtFullTextSearch = DorlaVex.C_Data.Table(strSQL)
             gvWaren.RefreshData()
+        Else
+            frm.Dispose()
         End If
 
     End Sub
