@@ -130,7 +130,7 @@ Partial Public Class F_Warenkatalog
         ' rather than from the user.
         bolLoad = True
         ' IST_NETTO True selects index 0 (netto), anything else index 1 (brutto).
-        rgNettoBrutto.SelectedIndex = If(dr("IST_NETTO"), 0, 1)
+        rgNettoBrutto.SelectedIndex = If(dr("IST_NETTO").ToString <> "" AndAlso dr("IST_NETTO"), 0, 1)
         bolLoad = False
         RefreshHabKopfDoc(0)
     End Sub
