@@ -199,6 +199,9 @@ Partial Public Class F_Warenkatalog
     Private Sub uchWarenGr_ValueChanged() Handles uchWarenGr.ValueChanged
         ' The unit defaults to the one set on the product group. A group without a unit clears the
         ' unit field; if no group row is found, the unit is left unchanged.
+        If uchWarenGr.ValueID = "" Then
+            Exit Sub
+        End If
         Dim dt As DataTable = C_Data.Table("SELECT T_WAREN_GR.ID_T_ME, T_ME.KURZ AS T_ME_KURZ, T_ME.LANG AS T_ME_LANG FROM T_WAREN_GR LEFT JOIN T_ME ON T_WAREN_GR.ID_T_ME = T_ME.ID WHERE T_WAREN_GR.ID = " & uchWarenGr.ValueID)
         If dt.Rows.Count <> 0 Then
             With dt.Rows(0)
