@@ -173,20 +173,28 @@ Partial Public Class F_Warenkatalog
         Dim pFilePath_info As New IO.FileInfo(pFilePath)
         Dim FullName As String = pFilePath_info.FullName
 
-        ' Inserts the row first so OUTPUT returns the new ID for the binary update below. RowCount
-        ' + 1 places it after the documents shown in the grid. Quotes in the file name are doubled
-        ' for the SQL literal.
+        FileStream = Nothing
+        Try
+            ' Get Length of the Selected File
+            FileStream = New System.IO.FileStream(FullName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            ' ReDim takes the upper bound, so the array holds Length + 1 bytes, and the last byte
+            ' stays zero and is stored as well.
+            ReDim FileData(FileStream.Length)
+
+            FileStream.ReadExactly(FileData, 0, FileStream.Length)
+            FileStream.Close()
+        Catch ex As Exception
+            If FileStream IsNot Nothing Then FileStream.Close()
+            C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.ucMssgBoxExclamation, "", "")
+            Return 0
+        End Try
+
+        ' Inserts the row first so OUTPUT returns the new ID for the binary update below. The
+        ' highest stored ORDNUNG + 1 places it after the existing documents. Quotes in the file
+        ' name are doubled for the SQL literal.
         NewDokumentenID = DorlaVex.C_Data.Table("INSERT INTO WARENKATALOG_DOKUMENTE (ID_WARENKATALOG,DOKUMENT,ORDNUNG) OUTPUT INSERTED.ID " &
-                                                  " VALUES(" & IdWarenKatalog & ", '" & pFilePath_info.Name.ToString.Replace("'", "''") & "'," & (gvKopfDoc.RowCount + 1) & ")").Rows(0)(0)
-
-        ' Get Length of the Selected File
-        FileStream = New System.IO.FileStream(FullName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        ' ReDim takes the upper bound, so the array holds Length + 1 bytes, and the last byte
-        ' stays zero and is stored as well.
-        ReDim FileData(FileStream.Length)
-
-        FileStream.ReadExactly(FileData, 0, FileStream.Length)
-        FileStream.Close()
+                                                  " SELECT " & IdWarenKatalog & ", '" & pFilePath_info.Name.ToString.Replace("'", "''") & "', ISNULL(MAX(ORDNUNG),0) + 1" &
+                                                  " FROM WARENKATALOG_DOKUMENTE WHERE ID_WARENKATALOG = " & IdWarenKatalog).Rows(0)(0)
 
         DorlaVex.C_Data.ExecuteSQL("UPDATE WARENKATALOG_DOKUMENTE SET DOKUMENT_FILE = @DOKUMENT_FILE WHERE ID = " & NewDokumentenID, New Microsoft.Data.SqlClient.SqlParameter() {
                                                           DorlaVex.C_Data.ParBindVarBinary("DOKUMENT_FILE", FileData)})
