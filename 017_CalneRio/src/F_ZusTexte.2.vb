@@ -247,6 +247,7 @@ Partial Public Class F_ZusTexte
             ExecuteSQL("UPDATE T_ZUSTEXTE SET UNZULASSIG = 1 , ID_USERS_ANDERUNG = " & CStr(ID_User) & ",DATUM_ANDERUNG =GETDATE()" & " WHERE ID=0" & tlSchablone.FocusedNode.Tag)
         Catch ex As Exception
             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.OKOnly, "", "")
+            Exit Sub
         End Try
 
         tlSchablone.Nodes.Remove(tlSchablone.FocusedNode)
@@ -265,7 +266,10 @@ Partial Public Class F_ZusTexte
         Do
 
             If Not F_InputBox.Run("", CStr(ColString.Item("3171")) & ":", strSchabloneName, "") OrElse
-               strSchabloneName = "" Then Exit Sub
+               strSchabloneName = "" Then
+                F_InputBox.Dispose()
+                Exit Sub
+            End If
 
             ' Names over 40 characters ask again, which matches the NVarChar(40) KURZ parameter;
             ' cancel or an empty name leaves the dialog.
