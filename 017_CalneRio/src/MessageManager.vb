@@ -82,6 +82,12 @@ Public Class MessageManager
                     attempts += 1
                 Loop
 
+                ' A worker that is still busy stops on its own next check; a fresh one takes over
+                If Instance.backgroundWorker.IsBusy Then
+                    Instance.backgroundWorker = New System.ComponentModel.BackgroundWorker() With {.WorkerSupportsCancellation = True}
+                    AddHandler Instance.backgroundWorker.DoWork, AddressOf Instance.BackgroundWorker_DoWork
+                End If
+
                 ' Close all alerts safely
                 Instance.CloseAllAlerts()
 
@@ -124,7 +130,8 @@ Public Class MessageManager
 
 
     Private Sub BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
-        While Not backgroundWorker.CancellationPending
+        Dim worker = DirectCast(sender, System.ComponentModel.BackgroundWorker)
+        While Not worker.CancellationPending
             CheckForMessage()
             Threading.Thread.Sleep(waitSecond * 1000)
         End While
@@ -132,13 +139,13 @@ Public Class MessageManager
 
 
     Private Sub CheckForMessage()
+        Dim message As MessageItem = Nothing
         SyncLock queueLock
             ' While the reply form is open, nothing is shown or reloaded.
             If Not isFormActive Then
                 If messageQueue.Count > 0 Then
-                    Dim message = messageQueue.Dequeue()
+                    message = messageQueue.Dequeue()
                     ' Only one message is shown per 5-second tick.
-                    ShowMessage(message)
                 Else
                     ' Messages are reloaded only once the queue is empty and at least waitSecond *
                     ' 2 seconds have passed. With waitSecond = 5, that is 10 s.
@@ -149,6 +156,9 @@ Public Class MessageManager
                 End If
             End If
         End SyncLock
+        If message IsNot Nothing Then
+            ShowMessage(message)
+        End If
     End Sub
 
 
