@@ -40,7 +40,7 @@ Public Class T_TableItemUni_ViewModel
     Public Overridable ReadOnly Property ReadOnly_ID As Boolean
         Get
             ' The ID is editable only while creating a record.
-            Return If(IsEditMode, Not IsNewItem, False)
+            Return If(IsEditMode, Not IsNewItem, True)
         End Get
     End Property
 
