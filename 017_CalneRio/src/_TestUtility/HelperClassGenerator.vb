@@ -33,7 +33,7 @@ Namespace _TestUtility
             Next
             ' The column assignments are wrapped into a single statement that projects dtSource
             ' rows.
-            s = " Dim list = dtSource.AsEnumerable().[Select](Function(x) New Object With {" & s & "}).ToList()"
+            s = " Dim list = dtSource.AsEnumerable().[Select](Function(x) New With {" & s & "}).ToList()"
             Return s
         End Function
 
@@ -77,7 +77,8 @@ Namespace _TestUtility
             While i <= colname.Length AndAlso pos > -1
                 Dim count = colname.Length - i
                 pos = colname.IndexOf("_", i, count)
-                If pos = -1 OrElse pos = colname.Length Then
+                If pos = -1 OrElse pos = colname.Length - 1 Then
+                    pos = -1
                     Exit While
                 End If
                 Dim one = Mid(result, pos + 2, 1)
