@@ -38,8 +38,8 @@ Public Class c_mdiRun
         Return RunF_Adr(MainForm, _ID_ADR, Typ, "")
     End Function
     ''' <summary>
-    ''' Steps run in this order: rights, number range for a new record, record lock, create right,
-    ''' caps, existing window, wait screen, create, register.
+    ''' Steps run in this order: rights, number range for a new record, caps, record lock, create right,
+    ''' existing window, wait screen, create, register.
     ''' </summary>
     Shared Function RunF_Adr(ByRef MainForm As Object, ByRef _ID_ADR As Integer, ByVal Typ As String, ByVal Action As String) As F_Adresse
 
@@ -59,6 +59,8 @@ Public Class c_mdiRun
             dt = Nothing
         End If
 
+        If Not MaxOpenForm("F_Adresse", _ID_ADR) Then Return Nothing
+
         ' Only an existing record that may be edited is locked. If the lock fails, the window
         ' opens read-only instead of being refused.
         If _ID_ADR <> 0 And Not readOnlyForm Then
@@ -70,7 +72,6 @@ Public Class c_mdiRun
             LanviVo.C_MssgBox.Meldung("FE-BR-01", LanviVo.ucMssgBoxTyp.Error, "", "")
             Return Nothing
         End If
-        If Not MaxOpenForm("F_Adresse", _ID_ADR) Then Return Nothing
 
         Dim frm_ As F_Adresse = Nothing
         ' With "Ja_receiveCall" the existing-window check and the registration are both skipped.
@@ -149,6 +150,8 @@ Public Class c_mdiRun
             dt = Nothing
         End If
 
+        If Not MaxOpenForm("F_AdresseDM", _ID_ADR) Then Return Nothing
+
         If (_ID_ADR <> 0 And Not readOnlyForm) Then
 
             If Not LanviVo.C_Lock.LockOn("ID_ADR", _ID_ADR) Then
@@ -162,8 +165,6 @@ Public Class c_mdiRun
             LanviVo.C_MssgBox.Meldung("FE-BR-01", LanviVo.ucMssgBoxTyp.Error, "", "")
             Return Nothing
         Else
-
-            If Not MaxOpenForm("F_AdresseDM", _ID_ADR) Then Return Nothing
 
             If CalbeTra.c_mdi.MDIFormOpen("F_AdresseDM" & _ID_ADR, _ID_ADR, frm) = False Then
                 Dim ms As System.Windows.Forms.Form
@@ -398,6 +399,8 @@ Public Class c_mdiRun
 
                 ret = frm
 
+            ElseIf pMainForm IsNot Nothing Then
+                DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
             End If
         End If
         Return ret
