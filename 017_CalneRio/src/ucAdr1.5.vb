@@ -74,17 +74,17 @@ Partial Public Class ucAdr1
             Else 'Koordinaten der Adresse mit Berücksictigung der Köner und Encode
 
                 If mydata.Rows(0)("STRASSE").ToString() <> "" Then
-                    strasse = mydata.Rows(0)("STRASSE").ToString().Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    strasse = mydata.Rows(0)("STRASSE").ToString() 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(strasse, System.Text.Encoding.UTF8) + ",")
                 End If
 
                 If mydata.Rows(0)("ORT").ToString() <> "" Then
-                    ort = mydata.Rows(0)("ORT").ToString().Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    ort = mydata.Rows(0)("ORT").ToString() 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(ort, System.Text.Encoding.UTF8) + ",")
                 End If
 
                 If mydata.Rows(0)("LANG").ToString() <> "" Then
-                    land = mydata.Rows(0)("LANG").ToString().Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    land = mydata.Rows(0)("LANG").ToString() 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(land, System.Text.Encoding.UTF8))
                 End If
 
@@ -100,19 +100,19 @@ Partial Public Class ucAdr1
             Else 'Koordinaten der Adresse mit Berücksictigung der Köner und Encode
 
                 If uctStrasse.Value <> "" Then
-                    strasse = uctStrasse.Value.Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    strasse = uctStrasse.Value 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(strasse, System.Text.Encoding.UTF8) + ",")
                 End If
 
                 If uctORT.Value <> "" Then
-                    ort = uctORT.Value.Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    ort = uctORT.Value 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(ort, System.Text.Encoding.UTF8) + ",")
                 End If
 
                 ' The country is taken from the long name (ValueLong). The coordinate dialog gets
                 ' the short Value instead.
                 If uchNationen.ValueLong <> "" Then
-                    land = uchNationen.ValueLong.Replace(" ", "+") 'Ohne '+' etstehen Leerzeichen, also '+' uberall setzen
+                    land = uchNationen.ValueLong 'UrlEncode setzt fuer Leerzeichen selbst '+'
                     url.Append(HttpUtility.UrlEncode(land, System.Text.Encoding.UTF8))
                 End If
 
