@@ -290,9 +290,15 @@ Partial Public Class ucAdrTabAnsprech
                           " = GETDATE() " &
                           " WHERE ID = " & IdAdr)
         _IsChanged = True
-        ' This check runs after the rows are written, so a False result skips the refresh, addon
-        ' and save event but leaves the saved data in place.
-        If C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) = False Then Return 0
+        ' This check runs after the rows are written, so a False result keeps the tab in edit mode
+        ' on the saved row and skips the addon and save event but leaves the saved data in place.
+        If C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) = False Then
+            Me.bbiNeu.Tag = ""
+            Call EnableButtons(True)
+            RefreshData(tmpID_Adr_Ansprech)
+            Call EnableButtons(False)
+            Return tmpID_Adr_Ansprech
+        End If
         Call EnableButtons(True)
         RefreshData(tmpID_Adr_Ansprech)
         Call C_Adr.ExecuteCustomAddon(Me, IdAdr, AdrTab, "SAVE", Me.gvAnsprch)
