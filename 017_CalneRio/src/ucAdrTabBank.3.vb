@@ -5,6 +5,8 @@ Partial Public Class ucAdrTabBank
     Inherits DevExpress.XtraEditors.XtraUserControl
     Implements IAdrTabControls
 
+    Private _BicFromBlz As Boolean = False
+
     Public Function ActionSave() As Integer Implements IAdrTabControls.ActionSave
         If Not ValidateChildren() Then
             Return 0
@@ -142,9 +144,14 @@ Partial Public Class ucAdrTabBank
         ' Marks the parent address as having changed sub-data.
         C_Data.ExecuteSQL(" UPDATE ADR SET  " & "DATUM_ANDERUNG_SUBDATA " & " = GETDATE()  WHERE ID = " & IdAdr)
         ' The row and the purpose flags are already written here, so a failing custom check
-        ' returns 0 without undoing the save and leaves the buttons in edit mode.
+        ' returns 0 without undoing the save and leaves the buttons in edit mode, on the saved row,
+        ' so that saving again updates it.
         _IsChanged = True
         If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then
+            bbiNeu.Tag = ""
+            Me.EnableButtons(True)
+            Me.RefreshData(lID)
+            Me.EnableButtons(False)
             Return 0
         End If
         Me.EnableButtons(True)
@@ -316,7 +323,9 @@ Partial Public Class ucAdrTabBank
                 If dtb.Rows.Count > 0 Then
                     ucnBLZ.Tag = dtb.Rows(0)!ID.ToString
                     uctBLZName.Value = dtb.Rows(0)!LANG.ToString()
+                    _BicFromBlz = True
                     uctBIC.Value = dtb.Rows(0)!BIC.ToString()
+                    _BicFromBlz = False
 
                 Else
                     ucnBLZ_ValuePressCtrl()
@@ -341,6 +350,7 @@ Partial Public Class ucAdrTabBank
         ' Clearing the BIC also clears the bank code and name, so the two never point to different
         ' banks.
         If uctBIC.Value = "" Then
+            If _BicFromBlz Then Exit Sub
             ucnBLZ.Tag = ""
             ucnBLZ.Value = ""
             uctBLZName.Value = ""
