@@ -119,7 +119,7 @@ Partial Public Class ucAdrTabBelege
                                                                Dim sfileName As String = C_SharedData.WindowsTempPath
                                                                If sfileName = "" Or Not Directory.Exists(sfileName) Then
                                                                    C_MssgBox.Meldung("FE-GL-47{" & sfileName & "}")
-                                                                   Return False
+                                                                   Return ""
                                                                End If
                                                                ' One trailing backslash is stripped so the join
                                                                ' below gives a single separator.
@@ -127,9 +127,10 @@ Partial Public Class ucAdrTabBelege
                                                                sDocumentFullname = sfileName & "\" & sEML_QMSfilename
                                                                Try
                                                                    If File.Exists(sDocumentFullname) Then File.Delete(sDocumentFullname)
-                                                                   Dim fs As FileStream = New FileStream(sDocumentFullname, FileMode.Create, FileAccess.Write)
-                                                                   fs.Write(objPositions, 0, objPositions.Length)
-                                                                   fs.Close()
+                                                                   Using fs As FileStream = New FileStream(sDocumentFullname, FileMode.Create, FileAccess.Write)
+                                                                       fs.Write(objPositions, 0, objPositions.Length)
+                                                                       fs.Close()
+                                                                   End Using
                                                                    Return sDocumentFullname
                                                                Catch ex As Exception
                                                                    C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & vbNewLine & "Path: " & sDocumentFullname.ToString & vbNewLine & vbNewLine & ex.Message)
