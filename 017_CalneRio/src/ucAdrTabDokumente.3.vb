@@ -138,9 +138,10 @@ Partial Public Class ucAdrTabDokumente
                                    & " WHERE ID = " & IdAdr)
 
                         Catch ex As Exception
-                            ' A failed write-back is only reported; the loop goes on and Closing
-                            ' still returns True.
+                            ' A failed write-back is reported and Closing returns False, so the
+                            ' tab stays open and the entry is kept for the next attempt.
                             C_MssgBox.ucMssgBox(ex.ToString, ucMssgBoxTyp.Critical, "", "")
+                            Return False
                         End Try
                     End If
                 End If
@@ -401,6 +402,7 @@ Partial Public Class ucAdrTabDokumente
                 If strAttachFileList <> "" Then strAttachFileList = strAttachFileList & ";"
                 strAttachFileList = strAttachFileList & FileName
             Else
+                If FileName = "" Then FileName = gvDokumente.GetRowCellValue(_GridRows(x), "DOKUMENT").ToString()
                 If FileName <> "" Then
                     If strMissingFile <> "" Then strMissingFile = strMissingFile & " ; "
                     strMissingFile = strMissingFile & FileName
@@ -419,14 +421,18 @@ Partial Public Class ucAdrTabDokumente
             Dim oMail As New c_eMail(IdAdr, "ADR_" & frmParameter.AdrKatTyp & "_EMAIL")
             oMail.ShowEmail(strAttachFileList, strMailAdr)
         Else
-            ' Only names set before a failure appear here; documents with no stored data fail with
-            ' an empty name and are left out.
+            ' Failed documents appear here by their temp path, or by their stored name when no
+            ' path was set.
             C_MssgBox.ucMssgBox("Dokument " & strMissingFile & " konnte nicht gefunden werden.$", ucMssgBoxTyp.Information, "", "")
         End If
     End Sub
 
 
     Private Sub gcDokumente_DragDrop(sender As Object, e As DragEventArgs) Handles gcDokumente.DragDrop
+        If IsReadOnly Then
+            C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Critical, "", "")
+            Exit Sub
+        End If
         'Use the DragEventArgs.
         If bbiNeu.Visibility = BarItemVisibility.Always AndAlso bbiNeu.Enabled = True Then
             Select Case e.Effect
