@@ -243,7 +243,7 @@ Partial Public Class ucAdrTabFoerderung
                         gvLeistKalkul.SetRowCellValue(gvLeistKalkul.FocusedRowHandle, "OFFEN", DBNull.Value)
                     Else
                         If pMENGE = "" Then
-                            gvLeistKalkul.SetRowCellValue(gvLeistKalkul.FocusedRowHandle, "OFFEN", CDec(pMENGE_IST))
+                            gvLeistKalkul.SetRowCellValue(gvLeistKalkul.FocusedRowHandle, "OFFEN", -CDec(pMENGE_IST))
                             Exit Sub
                         End If
                         If pMENGE_IST = "" Then
