@@ -134,7 +134,7 @@ Partial Public Class ucAdrTabFoerderung
         If _OpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             _fs = New System.IO.FileStream(_OpenFileDialog.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             _fsFileInfo = New System.IO.FileInfo(_OpenFileDialog.FileName)
-            Dim _byte(_fs.Length) As Byte
+            Dim _byte(_fs.Length - 1) As Byte
             ' CInt limits this to files under 2 GiB; longer lengths overflow.
             _fs.ReadExactly(_byte, 0, CInt(_fs.Length))
             _fs.Close()
@@ -183,7 +183,7 @@ Partial Public Class ucAdrTabFoerderung
         If _byteDokument IsNot Nothing Then
             Try
                 Dim _fsout As New System.IO.FileStream(_strPath, IO.FileMode.Create, IO.FileAccess.Write)
-                _fsout.Write(_byteDokument, 0, UBound(_byteDokument))
+                _fsout.Write(_byteDokument, 0, _byteDokument.Length)
                 _fsout.Close()
                 C_PrintXtra.OpenFile(_strPath)
             Catch ex As Exception
