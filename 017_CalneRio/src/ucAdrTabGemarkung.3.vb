@@ -73,7 +73,7 @@ Partial Public Class ucAdrTabGemarkung
             End If
         Else
             ' iNewID stays 0 for a new entry, which makes the call below insert instead of update.
-            iNewID = "0" & gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID").ToString
+            iNewID = "0" & C_Data.Table("SELECT ID FROM ADR_GEMARKUNGEN WHERE ID_T_GEMARKUNG=0" & CLng(Val(gvGemarkung.GetDataRow(gvGemarkung.FocusedRowHandle)("ID").ToString)) & " AND ID_ADR_WB = 0" & IdAdr).Rows(0)("ID").ToString
         End If
 
         'Update table ADR_GEMARKUNGEN
@@ -86,14 +86,20 @@ Partial Public Class ucAdrTabGemarkung
                         {"ID_ADR_WB", IdAdr},
                         {"ANTEIL", ucnGemarkungAnteil}})
 
-        ' By this point the row is written and flagged as changed. A false result at 102 returns
-        ' without undoing that write and before EnableButtons(True) runs.
+        ' By this point the row is written and flagged as changed. A failing custom check keeps
+        ' the write and the edit mode, on the saved row, so that saving again updates it.
         _IsChanged = True
 
         'Update date subdata
         DorlaVex.C_Data.ExecuteSQL(" UPDATE ADR SET  DATUM_ANDERUNG_SUBDATA  = GETDATE()  WHERE ID = " & IdAdr)
 
-        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then Return Nothing
+        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then
+            bbiNeu.Tag = ""
+            EnableButtons(True)
+            Me.RefreshData(CInt(Val(uchGemarkung.ValueID)))
+            EnableButtons(False)
+            Return Nothing
+        End If
 
         'Aktivierung Button clsoe
         EnableButtons(True)

@@ -1,9 +1,9 @@
--- wfp_ADR_GEMARKUNGEN_SEL @ID_ADR: the cadastral districts of a forest owner (ADR_GEMARKUNGEN.ID_ADR_WB) with the owner,
+-- wfp_ADR_GEMARKUNGEN_SEL @ID_ADR: the cadastral districts of a forest owner (ADR_GEMARKUNGEN.ID_ADR_WB), each by the district's ID, with the owner,
 -- its share (ANTEIL_PERCENT) and the share that no owner of the district holds (ANTEIL_REST), both as fractions of the stored
 -- percent (the grids show them with a percent format), and the texts of
 -- organisation, nation, state and county (the quick edit's districts widget, the districts tab, the main window's preview);
 -- the share as stored and the district's short and long name (the districts tab shows the focused row's in its fields).
-SELECT ADR_GEMARKUNGEN.ID, ADR.KURZBEZEICHNUNG AS WALDBESITZER,
+SELECT T_GEMARKUNG.ID, ADR.KURZBEZEICHNUNG AS WALDBESITZER,
        1 - (SELECT SUM(ISNULL(A.ANTEIL, 0)) FROM ADR_GEMARKUNGEN A WHERE A.ID_T_GEMARKUNG = T_GEMARKUNG.ID) / 100.0 AS ANTEIL_REST,
        ADR_GEMARKUNGEN.ANTEIL / 100.0 AS ANTEIL_PERCENT, ACL.KURZ AS ACL_KURZ, T_NATIONEN.KURZ_INTER AS T_NATIONEN_KURZ,
        T_BUNDESLAND.KURZ AS T_BUNDESLAND_KURZ, T_LANDKREIS.NUMMER AS T_LANDKREIS_NUMMER, T_GEMARKUNG.GEMEINDESCHLUESSEL,
