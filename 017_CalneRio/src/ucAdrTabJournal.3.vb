@@ -186,7 +186,7 @@ WHERE ADR_JOURNAL.ID_ADR = " & IdAdr)
                 Dim lSchedulerForm As CalneRio.F_Scheduler
                 lSchedulerForm = CalbeTra.c_mdi.MDIFormGet("F_SCHEDULER", 0)
                 If Not lSchedulerForm Is Nothing Then
-                    lSchedulerForm.DeleteJournalAppointment("ADR_JOURNAL", IdAdrJournal)
+                    lSchedulerForm.DeleteJournalAppointment("ADR_JOURNAL", CInt(lId))
                 End If
 
 
