@@ -42,6 +42,7 @@ Partial Public Class ucAdrTabJournal
         If gc.Views(0).IsFocusedView = True Then
             Dim vdtDoc As DataTable
 
+            If gvJournal.GetDataRow(gvJournal.FocusedRowHandle) Is Nothing Then Exit Sub
             vdtDoc = Table("SELECT FILE_MSG , FILE_NAME_MSG FROM ADR_JOURNAL WHERE ID = " & gvJournal.GetDataRow(gvJournal.FocusedRowHandle)("ID").ToString)
             If vdtDoc.Rows.Count <> 0 Then
                 ' A DBNull value gives "" here, which means no mail is stored for this row.
@@ -142,7 +143,7 @@ Partial Public Class ucAdrTabJournal
         End If
     End Sub
 
-    Private Sub deVon_Enter(sender As Object, e As EventArgs) Handles deTo.Enter
+    Private Sub deVon_Enter(sender As Object, e As EventArgs) Handles deFrom.Enter
         If Me.bbiSpeichern.Enabled = False Then
             lcTimeFrom.Focus()
         End If
