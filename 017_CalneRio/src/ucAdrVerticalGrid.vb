@@ -18,7 +18,7 @@ Public Class ucAdrVerticalGrid
         Set(ByVal Value As String)
             Me._Caption = Value
             ' Assumes Parent is a WidgetContainer; any other parent makes this cast throw.
-            CType(CType(Parent, DevExpress.XtraBars.Docking2010.Views.Widget.WidgetContainer).Document, DevExpress.XtraBars.Docking2010.Views.BaseDocument).Caption = getDocumentCaption(1)
+            CType(CType(Parent, DevExpress.XtraBars.Docking2010.Views.Widget.WidgetContainer).Document, DevExpress.XtraBars.Docking2010.Views.BaseDocument).Caption = getDocumentCaption(vgc.LeftVisibleRecord + 1)
         End Set
     End Property
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)>

@@ -34,6 +34,8 @@ namespace DevExpress.XtraVerticalGrid
             set { int old = focusedRecord; focusedRecord = value; if (old != value) LeftVisibleRecordChanged?.Invoke(this, new Events.IndexChangedEventArgs(value, old)); }
         }
         int focusedRecord;
+        /// <summary>The first visible record; this stand-in shows the focused record first.</summary>
+        public int LeftVisibleRecord { get { return focusedRecord; } }
         public VGridAppearanceCollection Appearance { get; } = new VGridAppearanceCollection();
         public VGridOptionsFilter OptionsFilter { get; } = new VGridOptionsFilter();
         public VGridOptionsFind OptionsFind { get; } = new VGridOptionsFind();
