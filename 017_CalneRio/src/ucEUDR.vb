@@ -45,7 +45,7 @@ Partial Public Class ucEUDR
     End Property
     Public ReadOnly Property GridControls As GridControl()
         Get
-            Return {Me.gcProdukt, Me.gcProduktDetail, Me.gcProduktDetail}
+            Return {Me.gcProdukt, Me.gcProduktProducent, Me.gcProduktDetail}
         End Get
     End Property
     Private dtProdukt, dtProducent, dtDetail As DataTable
