@@ -72,7 +72,6 @@ Public Class ucEUDRGrid
         ' during the rebind and the host gets one notification at the end.
         gvEUDR.Tag = True
         gcEUDR.DataSource = C_Data.Table("midetor_EUDR_KOPF_SEL", New SqlParameter() {C_Data.ParBindInt32("pID_ITEM", IdModule), C_Data.ParBindNVarCh("pTYP", 50, TypEUDR)})
-        gvEUDR.Tag = False
         gvEUDR.ClearGrouping()
         gcEUDR.ForceInitialize()
         gvEUDR.OptionsSelection.EnableAppearanceFocusedCell = False
