@@ -362,6 +362,7 @@ Public Class ucEUDRKopf
 
         'Set GridView Columns Layout per Code
         Dim gvColFix As New List(Of String)({
+                                            "ID",
                                             "NHM_NUMMER",
                                             "BESCHREIBUNG",
                                             "MASSE_KG",
@@ -419,6 +420,7 @@ Public Class ucEUDRKopf
 
         'Set GridView Columns Layout per Code
         Dim gvColFix As New List(Of String)({
+                                            "ID",
                                             "NAME",
                                             "ID_T_NATIONEN",
                                             "BESCHREIBUNG"
@@ -454,6 +456,8 @@ Public Class ucEUDRKopf
                 gvProdukt.CancelUpdateCurrentRow()
                 Return True
             Else
+                SyncGridRows(TryCast(gcProdukt.DataSource, DataTable), dtProdukt)
+                SyncGridRows(TryCast(gcProduktProducent.DataSource, DataTable), dtProduktProducent)
                 SetProduktDeleted(getGridFocusedRowId(gvProdukt))
                 gvProdukt.DeleteRow(gvProdukt.FocusedRowHandle)
                 RefreshGrid_Produkt()
@@ -471,14 +475,33 @@ Public Class ucEUDRKopf
         Return 0
     End Function
 
+    'Copies the rows shown in a grid copy back into its master table, matched by ID
+    Private Sub SyncGridRows(ByVal dtGrid As DataTable, ByVal dtTarget As DataTable)
+        If dtGrid Is Nothing OrElse dtTarget Is Nothing Then Return
+        For Each gridRow As DataRow In dtGrid.Rows
+            If gridRow.RowState = DataRowState.Deleted OrElse gridRow.RowState = DataRowState.Detached OrElse IsDBNull(gridRow("ID")) Then Continue For
+            Dim id As Integer = CInt(gridRow("ID"))
+            Dim target As DataRow = dtTarget.AsEnumerable().FirstOrDefault(Function(w) Not IsDBNull(w("ID")) AndAlso w.Field(Of Integer)("ID") = id)
+            If target Is Nothing Then
+                target = dtTarget.NewRow()
+                target.ItemArray = gridRow.ItemArray
+                If IsDBNull(target("IS_DELETED")) Then target("IS_DELETED") = False
+                dtTarget.Rows.Add(target)
+            Else
+                target.ItemArray = gridRow.ItemArray
+                If IsDBNull(target("IS_DELETED")) Then target("IS_DELETED") = False
+            End If
+        Next
+    End Sub
+
 
 #End Region
 
 #Region " EUDR Produkt: Helper "
 
     Private Sub SetProduktDeleted(ByVal pIdItem As Integer)
-        ' Only IDs above 0 are marked. Temporary negative IDs are not matched here.
-        If Not dtProdukt Is Nothing AndAlso dtProdukt.Rows.Count <> 0 AndAlso pIdItem > 0 Then
+        ' IDs other than 0 are marked, temporary negative IDs included.
+        If Not dtProdukt Is Nothing AndAlso dtProdukt.Rows.Count <> 0 AndAlso pIdItem <> 0 Then
             Dim rows As List(Of DataRow) = dtProdukt.AsEnumerable().Where(Function(w) w.Field(Of Integer)("ID") = pIdItem).ToList()
             For Each r As DataRow In rows
                 r("IS_DELETED") = True
@@ -498,7 +521,7 @@ Public Class ucEUDRKopf
 #Region " EUDR Produkt Producer: Helper "
 
     Private Sub SetProducentDeleted(ByVal pIdItem As Integer)
-        If Not dtProduktProducent Is Nothing AndAlso dtProduktProducent.Rows.Count <> 0 AndAlso pIdItem > 0 Then
+        If Not dtProduktProducent Is Nothing AndAlso dtProduktProducent.Rows.Count <> 0 AndAlso pIdItem <> 0 Then
             Dim row As List(Of DataRow) = dtProduktProducent.AsEnumerable().Where(Function(w) w.Field(Of Integer)("ID") = pIdItem).ToList()
             For Each r As DataRow In row
                 r("IS_DELETED") = True
@@ -508,7 +531,7 @@ Public Class ucEUDRKopf
     End Sub
 
     Private Sub SetProducentDeletedByProdukt(ByVal pIdProdukt As Integer)
-        If Not dtProduktProducent Is Nothing AndAlso dtProduktProducent.Rows.Count <> 0 AndAlso pIdProdukt > 0 Then
+        If Not dtProduktProducent Is Nothing AndAlso dtProduktProducent.Rows.Count <> 0 AndAlso pIdProdukt <> 0 Then
             Dim rows As List(Of DataRow) = dtProduktProducent.AsEnumerable().Where(Function(w) w.Field(Of Integer)("ID_EUDR_PRODUKT") = pIdProdukt).ToList()
             For Each r As DataRow In rows
                 'Set Producer deleted
@@ -615,6 +638,8 @@ Public Class ucEUDRKopf
         End If
         ' Posts the row being left before the producer grid switches to the new product.
         gvProdukt.UpdateCurrentRow()
+        ' Keeps the producer rows of the product being left in the master table before the rebind.
+        SyncGridRows(TryCast(gcProduktProducent.DataSource, DataTable), dtProduktProducent)
         RefreshGrid_Producent(getGridFocusedRowId(gvProdukt))
     End Sub
 
