@@ -25,6 +25,7 @@ Partial Class ucGridGenerator
     Dim MainFrom As String, MainWhere As String, ColumnIDs As String
     Dim isEditMode As Boolean
     Dim gvMem As C_GridView_Menu
+    Dim refreshFailed As Boolean
 
 
     Public Event OnCustomAction As LanreTo.DataAction
@@ -197,14 +198,19 @@ Partial Class ucGridGenerator
             If(Not blExpandOnGrDatasource Or strGroupBy = "", "", " GROUP BY " & strGroupBy) &
             If(strOrderBy = "", "", " ORDER BY " & strOrderBy)
 
-        gvData.Columns.Clear()
+        Dim dtData As DataTable
+        refreshFailed = False
 
         Try
-            gcData.DataSource = DorlaVex.C_Data.Table(ColName)
+            dtData = DorlaVex.C_Data.Table(ColName)
         Catch ex As Exception
-            C_MssgBox.ucMssgBox("Fehler in Datasource [" & NodeTag & "]" & vbNewLine & vbNewLine & ColName, ucMssgBoxTyp.Information, "", "")
+            refreshFailed = True
+            C_MssgBox.ucMssgBox("Fehler in Datasource [" & NodeTag & "]" & vbNewLine & ex.Message & vbNewLine & vbNewLine & ColName, ucMssgBoxTyp.Information, "", "")
             Return Nothing
         End Try
+
+        gvData.Columns.Clear()
+        gcData.DataSource = dtData
 
         gvData.ClearGrouping()
         gcData.ForceInitialize()
@@ -257,6 +263,7 @@ Partial Class ucGridGenerator
         Dim frm As New F_ColumnSelect
         If frm.Run(NodeTag, arsColumn, cbMain) Then
 
+            Dim prevColumnIDs As String = ColumnIDs
             ColumnIDs = ""
 
             For i = 0 To arsColumn.Count - 1
@@ -267,7 +274,12 @@ Partial Class ucGridGenerator
             gvData.Columns.Clear()
             RefreshData(0)
 
-            c_LetzteWerte.setTextUser(getUnigName, ColumnIDs, C_SharedData.ID_User)
+            If refreshFailed Then
+                ColumnIDs = prevColumnIDs
+                RefreshData(0)
+            Else
+                c_LetzteWerte.setTextUser(getUnigName, ColumnIDs, C_SharedData.ID_User)
+            End If
 
             ' Walks backwards because items are removed while iterating.
             For i As Integer = gvData.GroupSummary.Count - 1 To 0 Step -1
