@@ -59,20 +59,20 @@ Public Structure C_AdrItemKategorie
                     result.istOnlyANSPP = True
                 End If
 
-                If dta2.Rows(i)("TYP") = "ANSPP" Then
+                If dta2.Rows(i)("TYP").ToString = "ANSPP" Then
                     result.istANSPP = True
                 End If
 
-                If dta2.Rows(i)("TYP") = "ARBEI" Then
+                If dta2.Rows(i)("TYP").ToString = "ARBEI" Then
                     result.istArbeiter = True
                 End If
 
 
-                If dta2.Rows(i)("TYP") = "ORGEI" Then
+                If dta2.Rows(i)("TYP").ToString = "ORGEI" Then
                     result.istMandant = True
                 End If
 
-                If dta2.Rows(i)("TYP") = "WBFBG" Then
+                If dta2.Rows(i)("TYP").ToString = "WBFBG" Then
                     result.istWbFBG = True
                 End If
 
