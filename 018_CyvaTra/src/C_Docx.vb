@@ -1903,6 +1903,10 @@ Public Class C_Docx
             Select Case documentBody.ChildElements(e).GetType.Name
                 Case "Paragraph"
                     Dim pphp As ParagraphProperties = CType(documentBody.ChildElements(e), Paragraph).ParagraphProperties
+                    If pphp Is Nothing Then
+                        pphp = New ParagraphProperties()
+                        CType(documentBody.ChildElements(e), Paragraph).ParagraphProperties = pphp
+                    End If
                     If pphp.ParagraphStyleId Is Nothing Then
                         pphp.ParagraphStyleId = New ParagraphStyleId With {.Val = parastyleid}
                     End If
@@ -1936,7 +1940,7 @@ Public Class C_Docx
 
         height = image.Height / (image.VerticalResolution) * 914400
 
-        image = Nothing
+        image.Dispose()
 
         ' The id comes from the footer part, matching where the image was added.
         Return CellTextPicture1(mainDocumentPart.FooterParts(0).Footer.FooterPart.GetIdOfPart(imagePart), width, height)
@@ -1967,7 +1971,7 @@ Public Class C_Docx
 
         height = image.Height / (image.VerticalResolution) * 914400
 
-        image = Nothing
+        image.Dispose()
 
         'Die Seitenbreite bestimmen
         Dim PageWidth As Double = 0
@@ -2046,7 +2050,7 @@ Public Class C_Docx
 
         height = image.Height / (image.VerticalResolution) * 914400
 
-        image = Nothing
+        image.Dispose()
 
         width = width * Scale / 100
         height = height * Scale / 100
@@ -2078,7 +2082,7 @@ Public Class C_Docx
 
         Dim _RunProperties As New RunProperties()
         _RunProperties.Append(New OpenXmlElement() {
-                New FontSize() With {.Val = CStr(_TableFontSize)}
+                New FontSize() With {.Val = CStr(_TableFontSize * 2)}
                 })
 
         Dim _Drawing As New DocumentFormat.OpenXml.Wordprocessing.Drawing(
@@ -2134,7 +2138,7 @@ Public Class C_Docx
         _Paragraph.Append(New OpenXmlElement() {_ParagraphProperties})
 
         Dim _Run As New Run(New OpenXmlElement() {_Drawing})
-        _Run.Append(New OpenXmlElement() {_RunProperties})
+        _Run.PrependChild(_RunProperties)
 
         _Paragraph.Append(New OpenXmlElement() {_Run})
 
