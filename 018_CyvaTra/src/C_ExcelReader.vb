@@ -4,7 +4,7 @@ Imports System.IO
 
 Public Class C_ExcelReader
     Public Shared Sub GetSheetvalue(ByVal docName As String, ByVal ResultFile As String)
-        Dim sw As StreamWriter = File.CreateText(ResultFile)
+        Using sw As StreamWriter = File.CreateText(ResultFile)
         Dim spreadDoc As SpreadsheetDocument = SpreadsheetDocument.Open(docName, False)
 
         Using spreadDoc
@@ -33,8 +33,8 @@ Public Class C_ExcelReader
                 ' Positions in l count only stored cells, so l(4) is the fifth stored cell and
                 ' matches column E only when no earlier cell in the row is omitted.
                 Dim l As List(Of Cell) = sData.ChildElements(inx).Elements(Of Cell)().ToList()
-                ' Every row needs at least five stored cells, or l(4) fails.
-                If IsNothing(l(4).CellValue) Then
+                ' A row with fewer than five stored cells is treated as having an empty fifth cell.
+                If l.Count < 5 OrElse IsNothing(l(4).CellValue) Then
                     vCell = ""
                 Else
                     vCell = l(4).CellValue.Text
@@ -67,10 +67,11 @@ Public Class C_ExcelReader
 Finish:
         sw.Close()
         sw.Dispose()
+        End Using
     End Sub
 
     Public Shared Sub GetSheetHarvester(ByVal docName As String, ByVal ResultFile As String)
-        Dim sw As StreamWriter = File.CreateText(ResultFile)
+        Using sw As StreamWriter = File.CreateText(ResultFile)
         Using spreadDoc As SpreadsheetDocument = SpreadsheetDocument.Open(docName, False)
             Dim wbPart As WorkbookPart = spreadDoc.WorkbookPart
             Dim pk = wbPart.Workbook.Descendants(Of Sheet)
@@ -117,7 +118,7 @@ Finish:
                 ' Reading starts at the second stored cell, and since crange is never 0, each line
                 ' begins with a tab.
                 For crange As Integer = 1 To 24
-                    vCell = RetValueCell(wbPart, l(crange))
+                    vCell = RetValueCell(wbPart, If(crange < l.Count, l(crange), Nothing))
                     strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
                 Next
                 sw.WriteLine(strLine)
@@ -126,6 +127,7 @@ Finish:
 Finish:
         sw.Close()
         sw.Dispose()
+        End Using
     End Sub
 
     Private Shared Function RetValueCell(ByRef wbPart As WorkbookPart, ByRef theCell As Cell) As String
@@ -140,8 +142,16 @@ Finish:
                 value = CType(theCell.CellValue, CellValue).Text
             End If
         Else
-            ' Any other type, such as Boolean or an inline string, yields an empty string.
+            ' Any other type, such as a number or date, yields an empty string.
             Select Case theCell.DataType.Value
+                Case CellValues.Boolean
+                    If Not IsNothing(theCell.CellValue) Then
+                        value = theCell.CellValue.Text
+                    End If
+                Case CellValues.InlineString
+                    If Not IsNothing(theCell.InlineString) Then
+                        value = theCell.InlineString.InnerText
+                    End If
                 Case CellValues.String
                     value = CType(theCell.CellValue, CellValue).Text
                 Case CellValues.SharedString
