@@ -234,7 +234,7 @@ Partial Public Class C_ExcelWriter
                                                             "<sheets> " & _
                                                              "<sheet name=""{1}"" sheetId=""1"" r:id=""{0}"" /> " & _
                                                             "</sheets> " & _
-                                                       "</workbook>", relationshipId, SheetName))
+                                                       "</workbook>", relationshipId, System.Security.SecurityElement.Escape(SheetName)))
                 ' The empty sheetData is where SaveSheet appends rows later.
                 AddPartXml(newworksheetPart, "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?> " & _
                                                "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" >" & _
@@ -605,7 +605,7 @@ Partial Public Class C_ExcelWriter
         ' The returned index is the position of the appended format. With formats 0 to 8 present,
         ' it is 9.
         Dim currentIndex As UInt32Value = UInt32Value.FromUInt32(CType(stylesheet.CellFormats.ChildElements.Count - 1, UInteger))
-        stylesheet.CellFormats.Count = currentIndex
+        stylesheet.CellFormats.Count = UInt32Value.FromUInt32(CType(stylesheet.CellFormats.ChildElements.Count, UInteger))
         stylesheet.Save()
         Return currentIndex
     End Function
@@ -711,27 +711,21 @@ Partial Public Class C_ExcelWriter
         End If
 
         Dim BorderId As Integer = stylesheet.Borders.ChildElements.ToList().IndexOf(B)
+        Dim StyleId As Integer = stylesheet.CellFormats.ChildElements.Count
+        stylesheet.CellFormats.Append(New CellFormat() With {
+                     .BorderId = CUInt(BorderId),
+                     .ApplyBorder = True
+                 })
+        stylesheet.CellFormats.Count = CUInt(StyleId + 1)
         Dim SpanList As New ListValue(Of StringValue)()
 
 
         T.Spans = SpanList
-        ' Only columns A to D get cells, appended after any cells the row already has.
-        T.Append({New Cell() With {
-                     .CellReference = "A" & rowIndex,
-                     .StyleIndex = CUInt(BorderId)
-                 }})
-        T.Append({New Cell() With {
-                     .CellReference = "B" & rowIndex,
-                     .StyleIndex = CUInt(BorderId)
-                 }})
-        T.Append({New Cell() With {
-                     .CellReference = "C" & rowIndex,
-                     .StyleIndex = CUInt(BorderId)
-                 }})
-        T.Append({New Cell() With {
-                     .CellReference = "D" & rowIndex,
-                     .StyleIndex = CUInt(BorderId)
-                 }})
+        ' Only columns A to D get cells. Cells the row already has there are reused.
+        InsertCellInWorksheet("A" & rowIndex, worksheetPart).StyleIndex = CUInt(StyleId)
+        InsertCellInWorksheet("B" & rowIndex, worksheetPart).StyleIndex = CUInt(StyleId)
+        InsertCellInWorksheet("C" & rowIndex, worksheetPart).StyleIndex = CUInt(StyleId)
+        InsertCellInWorksheet("D" & rowIndex, worksheetPart).StyleIndex = CUInt(StyleId)
 
     End Sub
 
@@ -761,19 +755,23 @@ Partial Public Class C_ExcelWriter
         format = Nothing
         ' InStr returns a position, so any "0" anywhere in strFormat adds a number format.
         If InStr(strFormat, "0", CompareMethod.Binary) Then
-            Dim numberingFormatId As Integer = 0
+            Dim numberingFormatId As Integer = 164
             If IsNothing(stylesheet.NumberingFormats) Then
                 stylesheet.NumberingFormats = New NumberingFormats()
             Else
-                ' The new id equals the number of formats already present. With 8 present, the new
-                ' one gets id 8 and Count becomes 9.
-                numberingFormatId = stylesheet.NumberingFormats.ChildElements.Count
+                ' The new id follows the highest id already present and is at least 164, the first
+                ' id outside the built-in range. Count becomes the number of formats.
+                For Each nf As NumberingFormat In stylesheet.NumberingFormats.Elements(Of NumberingFormat)()
+                    If nf.NumberFormatId.Value >= numberingFormatId Then
+                        numberingFormatId = CInt(nf.NumberFormatId.Value) + 1
+                    End If
+                Next
             End If
             Dim numberingFormat = New NumberingFormat()
             numberingFormat.FormatCode = New StringValue(strFormat)
             numberingFormat.NumberFormatId = UInt32Value.FromUInt32(CUInt(numberingFormatId))
             stylesheet.NumberingFormats.Append(numberingFormat)
-            stylesheet.NumberingFormats.Count = UInt32Value.FromUInt32(CUInt(numberingFormatId + 1))
+            stylesheet.NumberingFormats.Count = UInt32Value.FromUInt32(CUInt(stylesheet.NumberingFormats.ChildElements.Count))
             _format.NumberFormatId = UInt32Value.FromUInt32(CUInt(numberingFormatId))
             _format.ApplyNumberFormat = New BooleanValue(True)
         End If
@@ -842,7 +840,7 @@ Partial Public Class C_ExcelWriter
 
         stylesheet.CellFormats.Append(_format)
         newFormatId = UInt32Value.FromUInt32(CUInt(stylesheet.CellFormats.ChildElements.Count - 1))
-        stylesheet.CellFormats.Count = newFormatId
+        stylesheet.CellFormats.Count = UInt32Value.FromUInt32(CUInt(stylesheet.CellFormats.ChildElements.Count))
         stylesheet.Save()
         Return newFormatId
     End Function
@@ -875,7 +873,7 @@ Partial Public Class C_ExcelWriter
         End If
 
         stylesheet.Fonts.Append(font)
-        stylesheet.Fonts.Count = CUInt(stylesheet.Fonts.ChildElements.Count - 1)
+        stylesheet.Fonts.Count = CUInt(stylesheet.Fonts.ChildElements.Count)
 
         Dim _format = New CellFormat()
         ' The font just appended is last, so its id is the child count minus one.
@@ -884,7 +882,7 @@ Partial Public Class C_ExcelWriter
 
         stylesheet.CellFormats.Append(_format)
         Dim newFormatId As UInt32Value = CUInt(stylesheet.CellFormats.ChildElements.Count - 1)
-        stylesheet.CellFormats.Count = newFormatId
+        stylesheet.CellFormats.Count = CUInt(stylesheet.CellFormats.ChildElements.Count)
         stylesheet.Save()
         Return newFormatId
     End Function
@@ -950,7 +948,7 @@ Partial Public Class C_ExcelWriter
                 ' string, not in the shared string table.
                 If IsNumeric(text) Then
                     cell.DataType = CellValues.Number
-                    cell.CellValue = New CellValue(text.Replace(",", "."))
+                    cell.CellValue = New CellValue(CDbl(text).ToString(System.Globalization.CultureInfo.InvariantCulture))
                 Else
                     cell.DataType = CellValues.String
                     cell.CellValue = New CellValue(text)
@@ -1023,10 +1021,9 @@ Partial Public Class C_ExcelWriter
         Else
             Dim refCell As Cell = Nothing
             For Each cell As Cell In T.Elements(Of Cell)()
-                ' Cells are kept in the order of a case-insensitive text comparison of references,
-                ' not by column number. When no reference compares greater, refCell stays Nothing
-                ' and InsertBefore adds the cell at the end.
-                If String.Compare(cell.CellReference.Value, cellReference, True) > 0 Then
+                ' Cells are kept in the order of their column number. When no cell has a greater
+                ' column, refCell stays Nothing and InsertBefore adds the cell at the end.
+                If getColumnIndex(New Regex("[A-Za-z]+").Match(cell.CellReference.Value).Value) > getColumnIndex(columnName) Then
                     refCell = cell
                     Exit For
                 End If
@@ -1067,6 +1064,14 @@ Partial Public Class C_ExcelWriter
         End While
 
         Return (columnName)
+    End Function
+
+    Private Shared Function getColumnIndex(columnName As String) As Integer
+        Dim index As Integer = 0
+        For Each ch As Char In columnName.ToUpperInvariant()
+            index = index * 26 + AscW(ch) - 64
+        Next
+        Return index
     End Function
 
     ''' <summary>
