@@ -170,6 +170,10 @@ Public Class AppMgr
         Dim DtTable As DataTable = C_Data.Table("wfp_USERS_SEL", {C_Data.ParBindID("ID_USERS", C_SharedData.ID_User)})
         ' This needs at least one row for the user. It replaces the language set from the ini
         ' file with the user's own language and culture.
+        If DtTable.Rows.Count = 0 Then
+            ucMssgBox("Invalid property value ID_User", ucMssgBoxTyp.ErrorOnlyOk, "", "")
+            CloseApp("")
+        End If
         C_Loc.SetLanguage(DtTable.Rows(0).Item("LANGUAGE").ToString, DtTable.Rows(0).Item("LANGUAGE_CULTURE").ToString)
         DtTable = Nothing
 
