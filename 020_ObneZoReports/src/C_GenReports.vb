@@ -84,7 +84,7 @@ Public Class C_GenReports
                 ' CustParam1 is expected as "yyyyMMdd|yyyyMMdd|flag". Parts that are left out keep
                 ' the defaults of one month ago up to now, and the flag is off.
                 Dim params As String() = paramAction.CustParam1.Split("|")
-                If params.Count > 0 Then
+                If params.Count > 0 AndAlso params(0) <> "" Then
                     dateStart = Date.ParseExact(params(0), "yyyyMMdd",
                                         System.Globalization.DateTimeFormatInfo.InvariantInfo)
                 End If
@@ -102,7 +102,7 @@ Public Class C_GenReports
                 Dim dateStart As Date = Now.AddMonths(-1)
                 Dim dateEnd As Date = Now
                 Dim params As String() = paramAction.CustParam1.Split("|")
-                If params.Count > 0 Then
+                If params.Count > 0 AndAlso params(0) <> "" Then
                     dateStart = Date.ParseExact(params(0), "yyyyMMdd",
                                         System.Globalization.DateTimeFormatInfo.InvariantInfo)
                 End If
