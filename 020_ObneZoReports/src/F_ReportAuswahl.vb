@@ -26,8 +26,8 @@ Public Class F_ReportAuswahl
         WfpLoc.C_Loc.LoadFormStrings(Me)
 
         RefreshData()
-        Me.ShowDialog()
         MelriTo.C_Position.LoadFormDX(Me)
+        Me.ShowDialog()
     End Sub
 
 
