@@ -75,9 +75,9 @@ Public Class C_CIM_FB_Imp
             ' ReadXml infers one DataTable per complex or repeated element, named after the
             ' element, and links nested tables through generated <parent>_Id columns. Those names
             ' drive the FB_ table and column mapping.
-            Dim fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
-            ds.ReadXml(fs)
-            fs.Close()
+            Using fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
+                ds.ReadXml(fs)
+            End Using
         Catch ex As Exception
             StrErrMessage = "Frachtbriefe XML [" & filePath & "]" & vbCrLf & ex.Message
             Return False
@@ -656,7 +656,7 @@ Public Class C_CIM_FB_Imp
                     ElseIf col.DataType = GetType(Decimal) Or col.DataType = GetType(Double) Then
                         colsSQLValues.Add(SQLNum(row(colName), 30, 10))
                     ElseIf col.DataType = GetType(Date) Then
-                        colsSQLValues.Add(SQLDate(row(colName)))
+                        colsSQLValues.Add(If(IsDBNull(row(colName)), "NULL", c_format.TransDateTime_toSQL(CDate(row(colName)))))
                     ElseIf col.DataType = GetType(DateTime) Then
                         colsSQLValues.Add(SQLTime(row(colName)))
                     Else
