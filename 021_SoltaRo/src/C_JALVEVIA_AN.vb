@@ -77,6 +77,7 @@ Public Class C_JALVEVIA_AN
 
         Dim strSQL As String
         Dim objID
+        Dim importOk As Boolean = True
         Try
             ' Each status of the note gets its own JALVEVIA_FILE row and note row. Statuses already
             ' stored are skipped, so a file that repeats known statuses inserts nothing.
@@ -106,13 +107,14 @@ Public Class C_JALVEVIA_AN
             ' Errors are not rethrown. The caller sees them only through StrErrMessage and the
             ' return value. Statuses inserted before the error stay stored.
             StrErrMessage = "Fehler in AN [InsertIntoJALVEVIA]" & vbCrLf & ex.Message
+            importOk = False
         End Try
 
         ' These hold the IDs from the last inserted status. They are 0 when every status was a
-        ' duplicate, and then the function returns False.
+        ' duplicate, and then the function returns False, as it does when an insert failed.
         ID_JALVEVIA_File = IdJALVEVIA_File
         ID_JALVEVIA_TABLE = IdJALVEVIA_Data
-        Return IdJALVEVIA_File <> 0
+        Return importOk AndAlso IdJALVEVIA_File <> 0
     End Function
     Public Overrides Function InsertIntoJALVEVIA(_IdKopf As Integer, _IdStatus As String) As Boolean
         ' Cleared here because GetDatasourceForJALVEVIA reports failure only through StrErrMessage. It
