@@ -134,10 +134,11 @@ Public Class C_JALVEVIA_SDN
             Next iStatus
         Catch ex As Exception
             StrErrMessage = "Fehler in SDN [InsertIntoJALVEVIA]" & vbNewLine & ex.Message
+            _JALVEVIA_FILE_ID = 0
         End Try
 
-        ' The ids are only replaced when at least one status was inserted. The result is False
-        ' when every status was already stored, or when the first insert failed.
+        ' The ids are only replaced when at least one status was inserted and no insert failed. The
+        ' result is False when every status was already stored, or when an insert failed.
         If _JALVEVIA_FILE_ID <> 0 Then
             ID_JALVEVIA_File = _JALVEVIA_FILE_ID
             ID_JALVEVIA_TABLE = _JALVEVIA_Table_ID
