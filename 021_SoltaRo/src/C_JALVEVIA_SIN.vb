@@ -84,6 +84,7 @@ Public Class C_JALVEVIA_SIN
 	Public Overrides Function InsertIntoJALVEVIA(fileJALVEVIA As EntityJALVEVIA.XmlFNLogistik) As Boolean
 		Dim _ID_JALVEVIA_File As Integer = 0
 		Dim _ID_JALVEVIA_Table As Integer = 0
+		Dim _ImportFehler As Boolean = False
 
 		Dim _SupplyHead As EntityJALVEVIA.FNDS = fileJALVEVIA.DS(0)
 		Try
@@ -224,8 +225,9 @@ Public Class C_JALVEVIA_SIN
 			Next
 		Catch ex As Exception
 			' An exception ends the loop; the IDs already written stay in the database, and the
-			' result below is still True if an earlier status got a file row.
+			' result below is False.
 			StrErrMessage = "Fehler in SIN [InsertIntoJALVEVIA]" & vbCrLf & ex.Message
+			_ImportFehler = True
 		End Try
 
 		' Both IDs refer to the last status written in the loop.
@@ -234,7 +236,7 @@ Public Class C_JALVEVIA_SIN
 
 		' Reports success by the last file ID, so a message whose statuses were all already
 		' imported returns False without any error message.
-		Return _ID_JALVEVIA_File <> 0
+		Return _ID_JALVEVIA_File <> 0 AndAlso Not _ImportFehler
 	End Function
 
 
