@@ -199,7 +199,7 @@ Public Class C_JalveviaMail
             & " FROM " _
             & " (SELECT @PROPERTY AS PROPERTY) M " _
             & " LEFT JOIN EINST_EMAIL ON EINST_EMAIL.PROPERTY_NAME = M.PROPERTY " _
-            & " WHERE EINST_EMAIL.ID_USERS IS NULL "
+            & " AND EINST_EMAIL.ID_USERS IS NULL "
 
         Dim dt As DataTable = C_Data.Table(sql, {C_Data.ParBindNVarCh("PROPERTY", 100, propertyName)}, False)
         ' The OAuth values come from the options, not EINST_EMAIL. These columns are added so
@@ -211,7 +211,7 @@ Public Class C_JalveviaMail
         dt.Columns.Add("OAUTH_SCOPES", GetType(String))
 
         ' Rows(0) always exists. The LEFT JOIN from the one-row derived table yields a single
-        ' all-NULL row when no setting matches, and that row passes the ID_USERS IS NULL filter.
+        ' all-NULL row when no setting with ID_USERS IS NULL matches.
         ' Its text columns then read as "" and fail validation, while the ISNULL columns default
         ' to 0.
         Dim dr As DataRow = dt.Rows(0)
