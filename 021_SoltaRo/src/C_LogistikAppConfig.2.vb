@@ -345,7 +345,7 @@ Partial Public Class C_LogistikAppConfig
 
         Next
 
-        If xNode.Elements.Any Then
+        If xNode.Elements(XName.Get("DATA", "")).Any Then
             Return xNode
         End If
 
