@@ -169,10 +169,10 @@ Partial Public Class C_LogistikAppConfig
       Dim xEudr = Add_ElementEudr(dt, "TDN")
       If Not xEudr Is Nothing Then xMain.Add(xEudr)
 
-      ' Only the first row supplies the photo count, so dt must hold at least one row and
-      ' ANZAHL_PHOTOS is read as one value for the whole section. Picture is always the last
-      ' child.
-      xMain.Add(New XElement("Picture", New XElement("MANDATORY", dt.Rows(0).Item("ANZAHL_PHOTOS"))))
+      ' Only the first row supplies the photo count, so Picture is added only when dt holds at
+      ' least one row, and ANZAHL_PHOTOS is read as one value for the whole section. Picture is
+      ' always the last child.
+      If dt.Rows.Count > 0 Then xMain.Add(New XElement("Picture", New XElement("MANDATORY", dt.Rows(0).Item("ANZAHL_PHOTOS"))))
 
       Return xMain
    End Function
