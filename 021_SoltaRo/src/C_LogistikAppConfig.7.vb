@@ -15,7 +15,7 @@ Partial Public Class C_LogistikAppConfig
     ''' <summary>
     ''' Imports one XML configuration under the header ConfigID and returns False only when no
     ''' MIDETOR element with children exists. The header is updated first, then detail rows are
-    ''' replaced, then texts are inserted.
+    ''' replaced, then texts are replaced when the file holds any.
     ''' </summary>
     Public Function ImportConfig(xmlPath As String, ModelID As Integer, ByRef ConfigID As Integer) As Boolean
         Dim XDoc As XDocument = XDocument.Load(xmlPath)
@@ -453,6 +453,7 @@ Partial Public Class C_LogistikAppConfig
         If StrList.Count > 0 Then
 
 
+            C_Data.ExecuteSQL("DELETE FROM JALVEVIA_APP_KONFIG_TEXT WHERE ID_JALVEVIA_APP_KONFIG_KOPF=0" & ConfigID)
             C_Data.ExecuteSQL(" INSERT INTO JALVEVIA_APP_KONFIG_TEXT (ID_JALVEVIA_APP_KONFIG_KOPF,NAME,TEXT )  VALUES " & Join(StrList.ToArray(), ","))
             StrList.Clear()
         End If
