@@ -36,8 +36,8 @@ Partial Public Class C_LogistikAppConfig
         End Get
     End Property
     ''' <summary>
-    ''' ValidData and GenerateConfixFile only ever set strError and never clear it. After one
-    ''' failure, IsValid stays False for this instance even if a later call succeeds.
+    ''' ValidData and GenerateConfixFile clear strError when they start and set it on failure, so
+    ''' IsValid reflects the most recent call.
     ''' </summary>
     Public ReadOnly Property IsValid As Boolean
         Get
@@ -72,6 +72,7 @@ Partial Public Class C_LogistikAppConfig
     End Sub
     Public Function ValidData(KopfID As Integer) As Boolean
         Dim dtKonfig As DataTable
+        strError = ""
         dtKonfig = DALLogistik.C_Data.Table(
             " SELECT K.ID, K.EXPORTPFAD " &
             "  FROM JALVEVIA_APP_KONFIG_KOPF K " &
@@ -123,6 +124,7 @@ Partial Public Class C_LogistikAppConfig
     ''' in ErrorMsg.
     ''' </summary>
     Public Function GenerateConfixFile(KopfID As Integer) As String
+        strError = ""
         ' If the constructor gave no path and no header row exists, the path stays "". The save
         ' then throws and ends up in the Catch below.
         If strFilePathExport = "" Then
