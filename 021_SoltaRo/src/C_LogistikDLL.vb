@@ -78,6 +78,7 @@ Public Class C_LogistikDLL
             ' Opens a new connection whenever the shared one is missing or in any state other than
             ' Open.
             If ConnOK() = False Then
+                If Not _myConnection Is Nothing Then _myConnection.Dispose()
                 _myConnection = New Microsoft.Data.SqlClient.SqlConnection(_myConnString)
                 _myConnection.Open()
             End If
