@@ -1445,17 +1445,17 @@ Public Class C_LogistikDataJALVEVIA
             ' return an empty string.
             Select Case strColumnName
                 Case "CreationDate"
-                    myReturn = GetRowValue(dr, "Status_CreationDate")
+                    If dr.Table.Columns.Contains("Status_CreationDate") Then myReturn = GetRowValue(dr, "Status_CreationDate")
                 Case "CreationTime"
-                    myReturn = GetRowValue(dr, "Status_CreationTime")
+                    If dr.Table.Columns.Contains("Status_CreationTime") Then myReturn = GetRowValue(dr, "Status_CreationTime")
                 Case "Status_CreationDate"
-                    myReturn = GetRowValue(dr, "CreationDate")
+                    If dr.Table.Columns.Contains("CreationDate") Then myReturn = GetRowValue(dr, "CreationDate")
                 Case "Status_CreationTime"
-                    myReturn = GetRowValue(dr, "CreationTime")
+                    If dr.Table.Columns.Contains("CreationTime") Then myReturn = GetRowValue(dr, "CreationTime")
                 Case "StatusAdditionalInformation"
-                    myReturn = GetRowValue(dr, "AdditionalInformation")
+                    If dr.Table.Columns.Contains("AdditionalInformation") Then myReturn = GetRowValue(dr, "AdditionalInformation")
                 Case "AdditionalInformation"
-                    myReturn = GetRowValue(dr, "StatusAdditionalInformation")
+                    If dr.Table.Columns.Contains("StatusAdditionalInformation") Then myReturn = GetRowValue(dr, "StatusAdditionalInformation")
             End Select
         End If
 
