@@ -77,6 +77,7 @@ Partial Public Class C_Data
         ' ignored until CloseConnection runs.
         If Not ConnOK() Then
             _strConnectionString = strConnection
+            If _myConnection IsNot Nothing Then _myConnection.Dispose()
             _myConnection = New SqlConnection(strConnection)
             _myConnection.Open()
         End If

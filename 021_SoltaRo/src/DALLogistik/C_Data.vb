@@ -282,12 +282,12 @@ Friend Class C_Data
             ' separator.
             value = CDec(_value)
         End If
-        par = New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, CByte(Precision), CByte(Scale), nameOfPar, DataRowVersion.Current, value)
+        par = New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, CByte(Precision), CByte(Scale), nameOfPar, DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
         Return par
     End Function
 
     Public Shared Function ParBindDate(nameOfPar As String, value As Date?) As SqlParameter
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
         Return par
     End Function
 
