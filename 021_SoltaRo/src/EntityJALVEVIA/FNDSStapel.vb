@@ -18,12 +18,16 @@ Public Class FNDSStapel
     End Set
   End Property
   Private _GUID As String = ""
+  Private _GeneratedGUID As String = ""
   Public Property [GUID]() As String
     Get
       If String.IsNullOrEmpty(_GUID) = True Then
-        ' A fresh GUID is made on every read and never stored, so two reads of an unset GUID give
-        ' different values.
-        Return System.Guid.NewGuid.ToString()
+        ' While no GUID is assigned, one is made on the first read and kept, so later reads of an unset
+        ' GUID give the same value.
+        If String.IsNullOrEmpty(_GeneratedGUID) = True Then
+          _GeneratedGUID = System.Guid.NewGuid.ToString()
+        End If
+        Return _GeneratedGUID
       End If
       Return _GUID
     End Get
