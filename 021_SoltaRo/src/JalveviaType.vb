@@ -76,14 +76,14 @@ Public Structure JalveviaType
     ''' Equal codes always give equal hashes, which keeps this consistent with Equals.
     ''' </summary>
     Public Overrides Function GetHashCode() As Integer
-        If m_Kod.ToString = "" Then
+        If String.IsNullOrEmpty(m_Kod) Then
             Return 0
         End If
         Return 1
     End Function
 
     Public Overrides Function ToString() As String
-        Return m_Kod.ToString()
+        Return If(m_Kod, "")
     End Function
 
     ''' <summary>
