@@ -25,6 +25,7 @@ Partial Public Class C_Loc
             Select Case pLanguage
                 Case "DE", "FR", "GB", "BG", "SI", "HR", "RS", "BA", "NL", "IT", "PL", "CZ", "SK"
                     _Language = pLanguage
+                    StringTable = _Language
                 Case Else
                     _Language = "DE"
                     StringTable = _Language
@@ -73,7 +74,7 @@ Partial Public Class C_Loc
                 Case "PL"
                     pCulture = "pl-PL"
                 Case "CZ"
-                    pCulture = "cz-CZ"
+                    pCulture = "cs-CZ"
                 Case "SK"
                     pCulture = "sk-SK"
                 Case Else
