@@ -238,6 +238,7 @@ Partial Public Class F_A_T_KAT_JOURNAL
             C_Data.ExecuteSQL("UPDATE T_KAT_JOURNAL SET STANDART = 0 WHERE ID <> " & SelID)
         End If
 
+        Me.bbiNeu.Tag = ""
         Call EnableButtons(True)
         Call RefreshGrid(SelID)
 
