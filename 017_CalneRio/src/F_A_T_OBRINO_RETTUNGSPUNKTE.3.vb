@@ -176,8 +176,8 @@ Partial Public Class F_A_T_OBRINO_RETTUNGSPUNKTE
         If UniqueValue() = True Then
             C_MssgBox.Meldung("FE-SD-01{" & uctTabelleNummer.ValueCaption & "}",
                                  ucMssgBoxTyp.Fehler, "", "")
-            ' A duplicate number puts the focus on the short name field.
-            uctTabelleKurz.Focus()
+            ' A duplicate number puts the focus on the number field.
+            uctTabelleNummer.Focus()
             Exit Sub
         End If
 
