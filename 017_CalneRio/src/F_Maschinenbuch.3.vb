@@ -386,7 +386,7 @@ Partial Public Class F_Maschinenbuch
                 Dim tabWaren As DataTable
                 tabWaren = Table("wfp_WARENKATALOG_SEL", ParBindInt32("ID_WARENKAT", ID_WarenKat))
                 ' If the item is not found, the field keeps its previous values.
-                If tabWaren.Rows.Count = 0 Then Exit Sub
+                If tabWaren.Rows.Count = 0 Then f.Dispose() : Exit Sub
 
                 row = tabWaren.Rows(0)
                 uchWarenkatalog.Value = row("NUMMER").ToString
