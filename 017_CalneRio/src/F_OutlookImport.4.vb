@@ -35,11 +35,10 @@ Partial Public Class F_OutlookImport
             If folder.Folders(di).Folders.Count <> 0 Then
                 SubNode = Nothing
                 SubNode = tlOutlook.AppendNode(New Object() {folder.Folders(di).Name}, node)
-                strTag &= "_" & folder.Folders(di).Name
-                SubNode.Tag = strTag
+                SubNode.Tag = strTag & "_" & folder.Folders(di).Name
                 alNode.Add(SubNode.Tag)
                 alOutlook.Add(folder.Folders(di))
-                GetSubFolder(folder.Folders(di), SubNode, strTag)
+                GetSubFolder(folder.Folders(di), SubNode, CStr(SubNode.Tag))
             Else
                 tlOutlook.AppendNode(New Object() {folder.Folders(di).Name}, node).Tag = strTag & "_" & folder.Folders(di).Name
                 alNode.Add(strTag & "_" & folder.Folders(di).Name)
@@ -163,9 +162,9 @@ Partial Public Class F_OutlookImport
             GridHelp(Me, "E-Mail: " & Dr("SUBJECT").ToString, "", "SELECT ID,NAME AS [Name$],KURZ AS [Kurzbezeichnung$],EMAIL AS [E-Mail$],INFO as [Info$] FROM (" & sSQLend & ") A")
         Else
             Dim iCount As Integer = 0
+            SplashScreenManager.ShowForm(Me, GetType(ValvaLia.WaitForm), True, True, False)
+            SplashScreenManager.Default.SetWaitFormCaption(colString("311"))
             For ic = 0 To gvEmail.DataRowCount - 1
-                SplashScreenManager.ShowForm(Me, GetType(ValvaLia.WaitForm), True, True, False)
-                SplashScreenManager.Default.SetWaitFormCaption(colString("311"))
                 If gvEmail.GetDataRow(ic)("AUSWAHL") = True Then
                     iCount += 1
                     SplashScreenManager.Default.SetWaitFormDescription("Email importieren... " & iCount & "/" & bbiImport.Tag)
