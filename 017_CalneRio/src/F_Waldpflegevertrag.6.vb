@@ -136,9 +136,9 @@ Partial Public Class F_Waldpflegevertrag
                     ReminderInfo = ""
                 Else
                     ' The reminder fires one day before the plan date, so a plan on the 15th
-                    ' alerts on the 14th. In the format string "/" is the current culture's date
-                    ' separator, not always a literal slash.
-                    ReminderInfo = "<Reminders> <Reminder AlertTime=""" & Format(ucdDatumPlan.ValueDate.AddDays(-1), "MM/dd/yyyy HH:mm:ss") & """ TimeBeforeStart=""01.00:00:00"" /> </Reminders>"
+                    ' alerts on the 14th. The alert time is written with the invariant culture,
+                    ' so "/" is always a literal slash.
+                    ReminderInfo = "<Reminders> <Reminder AlertTime=""" & ucdDatumPlan.ValueDate.AddDays(-1).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & """ TimeBeforeStart=""01.00:00:00"" /> </Reminders>"
                 End If
 
                 ' Without a plan date the appointment starts and ends at GETDATE() and has no
