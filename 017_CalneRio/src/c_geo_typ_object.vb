@@ -240,6 +240,7 @@ Public Class c_geo_typ_object
         Dim strFilee As String = LanviVo.C_SharedData.WindowsTempPath & Replace(fInfo.Name, ".", "_") & "_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".xml"
 
         Dim dtGeo As DataTable = C_Map.GeoFromKML(obj_Open_Dialog_Settings.FileName)
+        Dim blnRet As Boolean = False
 
         If dtGeo.Rows.Count = 0 Then
             ' KML-Datei enhält kein Geoobjekt
@@ -250,6 +251,7 @@ Public Class c_geo_typ_object
         If dtGeo.Rows.Count = 1 Then
             If GeoObject_InsertFromKLM(dtGeo.Rows(0), fInfo.Name, ID_GTO, TableName) > 0 Then
                 C_MssgBox.Meldung("IN-GL-23", ucMssgBoxTyp.Information, "", "")
+                blnRet = True
             End If
         Else
             ' KML-Datei enhält mehrere Geoobjektte ==>AUSWAHL
@@ -267,11 +269,12 @@ Public Class c_geo_typ_object
                     ' Datum Speichern
                     If GeoObject_InsertFromKLM(dtGeo.Rows(strNO_Select), fInfo.Name, ID_GTO, TableName) > 0 Then
                         C_MssgBox.Meldung("IN-GL-23", ucMssgBoxTyp.Information, "", "")
+                        blnRet = True
                     End If
                 End If
             End If
         End If
-        Return True
+        Return blnRet
     End Function
 
     Public Shared Sub GeoObject_Save(geoTyp As String, IDGeoPos As Integer, lPoints As List(Of C_GmapPoint), ID_GTO As Integer, TableName As String)
@@ -304,7 +307,7 @@ Public Class c_geo_typ_object
 
                                    If IDGeoPos = 0 Then
                                        strSQL = "INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG ,GEO) " & " OUTPUT INSERTED.ID " & $" VALUES({C_SharedData.ID_User},{C_SharedData.ID_User}, GETDATE(), GETDATE(),{strSQLComand} )  "
-                                       IDGeoPos = C_Data.Table(strSQL).AsEnumerable.ElementAtOrDefault(0).Item(0)
+                                       Return C_Data.Table(strSQL).AsEnumerable.ElementAtOrDefault(0).Item(0)
                                    Else
                                        strSQL = "UPDATE GEO_POSITION SET DATUM_ANDERUNG = GETDATE(), ID_USERS_ANDERUNG= " & " " & C_SharedData.ID_User & " , GEO = " & strSQLComand & " WHERE ID=" & IDGeoPos
                                        C_Data.ExecuteSQL(strSQL)
