@@ -237,6 +237,8 @@ Partial Public Class ucAdr1
 
                 If tData.Rows(0)("ID_T_BUNDESLAND").ToString = "" Then
                     uchBundesland.ValueID = tData.Rows(0)("ID_T_BUNDESLAND").ToString
+                    uchBundesland.Value = ""
+                    uchBundesland.ValueLong = ""
                     uchBundesland_ValueChanged()
                 Else
                     uchBundesland.ValueID = tData.Rows(0)("ID_T_BUNDESLAND").ToString
