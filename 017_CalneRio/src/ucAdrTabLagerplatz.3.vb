@@ -257,7 +257,7 @@ Partial Public Class ucAdrTabLagerplatz
         End If
     End Sub
 
-    Private Sub uctLagerPLZ_ValuePressCtrl() Handles uctLagerOrt.ValuePressCtrl
+    Private Sub uctLagerPLZ_ValuePressCtrl() Handles uctLagerPLZ.ValuePressCtrl
         Dim _Sql As String
         Dim _Id As Integer = 0
         ' Lists every postcode and town pair without a filter.
