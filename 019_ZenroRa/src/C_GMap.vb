@@ -38,7 +38,7 @@ Public Class C_GMap
     Public ReadOnly Property GetAllMapProviderList() As List(Of MapType)
         Get
             Dim defMapsProviderList As List(Of MapType) = GetDefMapProviderList
-            defMapsProviderList.Add(New MapType("Swiss Topo Map", SwissTopoMapProvider.Instance))
+            If Not defMapsProviderList.Exists(Function(m) m.Map Is SwissTopoMapProvider.Instance) Then defMapsProviderList.Add(New MapType("Swiss Topo Map", SwissTopoMapProvider.Instance))
             defMapsProviderList.Add(New MapType("NavLog-Germany", NavLogMapProvider.Instance))
             defMapsProviderList.Add(New MapType("WebAtlasDE BB-BE", BrandenburgMapProvider.Instance))
             defMapsProviderList.Add(New MapType("DE basemap.de", DEBasemapMapProvider.Instance))
