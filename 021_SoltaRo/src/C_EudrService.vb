@@ -1124,15 +1124,17 @@ Public Class C_EudrService
         Dim loginUrl As String = getApiServiceUrl("/api/Service/Login")
         Dim jsonContent As String = JsonConvert.SerializeObject(New With {.UserName = pUserName, .Password = pPsw, .AppName = pAppName})
         Dim content As StringContent = New StringContent(jsonContent, Encoding.UTF8, "application/json")
-        Dim client = New HttpClient()
-        Dim response = client.PostAsync(loginUrl, content).Result
-        If response.IsSuccessStatusCode Then
-            Dim responseString = response.Content.ReadAsStringAsync().Result
-            Dim jsonObject = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(responseString)
-            token = jsonObject("token")
-        Else
-            Console.WriteLine("Login failed: " & response.StatusCode)
-        End If
+        Using client = New HttpClient()
+            Using response = client.PostAsync(loginUrl, content).Result
+                If response.IsSuccessStatusCode Then
+                    Dim responseString = response.Content.ReadAsStringAsync().Result
+                    Dim jsonObject = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(responseString)
+                    token = jsonObject("token")
+                Else
+                    Console.WriteLine("Login failed: " & response.StatusCode)
+                End If
+            End Using
+        End Using
         Return token
     End Function
 
