@@ -273,7 +273,7 @@ Public Class C_EudrServiceOld
                     Dim comItem = statement.commodities(iCom)
 
                     SQL = "INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF,NHM_NUMMER,BESCHREIBUNG,MASSE_KG ,DATUM_IMPORT) OUTPUT INSERTED.ID " &
-                                $" VALUES ({IdKopf}, @NHM_NUMMER, @BESCHREIBUNG, {comItem?.descriptors.goodsMeasure.volume.ToSQL}, GETDATE()  )"
+                                $" VALUES ({IdKopf}, @NHM_NUMMER, @BESCHREIBUNG, {comItem?.descriptors.goodsMeasure.netWeight.ToSQL}, GETDATE()  )"
 
                     ' OUTPUT INSERTED.ID returns the new product key in the first cell. The
                     ' species and producer rows are linked to it.
@@ -287,8 +287,8 @@ Public Class C_EudrServiceOld
                         C_Data.ExecuteSQL("UPDATE EUDR_PRODUKT SET DATUM_IMPORT = getdate() " &
                                           " , NHM_NUMMER = @NHM_NUMMER " &
                                           " , BESCHREIBUNG = @BESCHREIBUNG " &
-                                          $" , MASSE_KG = {.descriptors.goodsMeasure?.volume.ToSQL} " &
-                                          $" , MASSE_FM = {.descriptors.goodsMeasure?.netWeight.ToSQL} " &
+                                          $" , MASSE_KG = {.descriptors.goodsMeasure?.netWeight.ToSQL} " &
+                                          $" , MASSE_FM = {.descriptors.goodsMeasure?.volume.ToSQL} " &
                                           $" WHERE ID = {ID_EUDR_PRODUKT}",
                                                     C_Data.ParBindNVarCh("NHM_NUMMER", 150, comItem.hsHeading, True),
                                                     C_Data.ParBindNVarCh("BESCHREIBUNG", 2000, comItem?.descriptors?.descriptionOfGoods, True)
@@ -618,7 +618,7 @@ Public Class C_EudrServiceOld
                              .volume = comRow.ToFieldValue(Of Decimal)("volume", True),
                               .volumeSpecified = comRow.ToFieldValue(Of Boolean)("volumeSpecified", True),
                              .percentageEstimationOrDeviation = comRow.ToFieldValue(Of Decimal)("percentageEstimationOrDeviation", True),
-                            .percentageEstimationOrDeviationSpecified = comRow.ToFieldValue(Of Boolean)("percentageEstimationOrDeviation", True),
+                            .percentageEstimationOrDeviationSpecified = comRow.ToFieldValue(Of Boolean)("percentageEstimationOrDeviationSpecified", True),
                             .supplementaryUnit = comRow.ToFieldValue(Of Decimal)("supplementaryUnit", True),
                             .supplementaryUnitQualifier = comRow.ToFieldValue(Of String)("supplementaryUnitQualifier", True),
                               .supplementaryUnitQualifierSpecified = comRow.ToFieldValue(Of Boolean)("supplementaryUnitQualifierSpecified", True),
@@ -931,14 +931,16 @@ Public Class C_EudrServiceOld
         Dim jsonContent As String = Newtonsoft.Json.JsonConvert.SerializeObject(loginData)
         Dim apiContent = New System.Net.Http.StringContent(jsonContent, System.Text.Encoding.UTF8, "application/json")
 
-        Dim apiClient As New System.Net.Http.HttpClient
-        Dim apiResponse As System.Net.Http.HttpResponseMessage = apiClient.PostAsync(url, apiContent).Result
-        If apiResponse.IsSuccessStatusCode Then
-            Dim jsonResponse As String = apiResponse.Content.ReadAsStringAsync.Result
-            result = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(jsonResponse)("token")
-        Else
-            Console.WriteLine("Login failed: " & apiResponse.StatusCode)
-        End If
+        Using apiClient As New System.Net.Http.HttpClient
+            Using apiResponse As System.Net.Http.HttpResponseMessage = apiClient.PostAsync(url, apiContent).Result
+                If apiResponse.IsSuccessStatusCode Then
+                    Dim jsonResponse As String = apiResponse.Content.ReadAsStringAsync.Result
+                    result = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(jsonResponse)("token")
+                Else
+                    Console.WriteLine("Login failed: " & apiResponse.StatusCode)
+                End If
+            End Using
+        End Using
         Return result
     End Function
 End Class
