@@ -229,27 +229,31 @@ Public Class C_LogistikComm
 
             ' Creates one new JALVEVIA_FILE and JALVEVIA_TRANSPORT_ORDER pair per status entry, each copied
             ' from the same source rows. The new IDs are read with SCOPE_IDENTITY() in the same batch
-            ' as each insert.
+            ' as each insert, and a status entry is skipped when an insert adds no row.
             For Each statusSub In objStatusSubRoot.Status
                 '--------------
                 'insert of new JALVEVIA_FILE
                 '--------------
-                Dim newID_T_JALVEVIA_FILE = CInt(DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_FILE (ID_TRANSPORTAUFTRAG, ID_USERS, DATUM," & columns_JalveviaFile & ") " &
+                Dim newFileID As Object = DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_FILE (ID_TRANSPORTAUFTRAG, ID_USERS, DATUM," & columns_JalveviaFile & ") " &
                                                                      " SELECT  " & ID_TransportAuftrag_ORIG & "ID_TRANSPORTAUFTRAG , " &
                                                                      C_LogistikDLL.ID_USER & " ID_USERS , GETDATE() DATUM , " & columns_JalveviaFile &
                                                                      " FROM JALVEVIA_FILE" &
                                                                      " WHERE  ID=0" & ID_T_JALVEVIA_FILE &
-                                                                     " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0))
+                                                                     " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0)
+                If IsDBNull(newFileID) Then Continue For
+                Dim newID_T_JALVEVIA_FILE = CInt(newFileID)
 
 
                 '--------------
                 'insert of new JALVEVIA_TRANSPORT_ORDER
                 '--------------
-                Dim newID_JALVEVIA_TRANSPORT_ORDER = CInt(DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_TRANSPORT_ORDER (ID_JALVEVIA_FILE," & columns_Order & ") " &
+                Dim newOrderID As Object = DALLogistik.C_Data.Table(" INSERT INTO JALVEVIA_TRANSPORT_ORDER (ID_JALVEVIA_FILE," & columns_Order & ") " &
                                                                               " SELECT TOP 1  " & newID_T_JALVEVIA_FILE & " ID_JALVEVIA_FILE  , " & columns_Order &
                                                                               " FROM JALVEVIA_TRANSPORT_ORDER" &
                                                                               " WHERE  ID =" & ID_JALVEVIA_TRANSPORT_ORDER &
-                                                                              " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0))
+                                                                              " SELECT SCOPE_IDENTITY() ").Rows(0).Item(0)
+                If IsDBNull(newOrderID) Then Continue For
+                Dim newID_JALVEVIA_TRANSPORT_ORDER = CInt(newOrderID)
 
                 ' Empty status fields are written as NULL, not as empty text. Coordinates have
                 ' commas replaced by dots and are cut to 10 characters, so "47,12345678" becomes
@@ -1314,8 +1318,8 @@ Public Class C_LogistikComm
             mainTransportDT = Nothing
 
             ' Pre-transports are the orders that point to this order and for which a pre-freight
-            ' note exists on this order. A pre-transport is listed once per such note.
-            Dim preTransportDT As DataTable = DALLogistik.C_Data.Table("SELECT t1.ID, t1.ID_TRANSPORTAUFTRAG_PRETRANSP , t1.ID_GEO_POSITION " &
+            ' note exists on this order. Each pre-transport is listed once.
+            Dim preTransportDT As DataTable = DALLogistik.C_Data.Table("SELECT DISTINCT t1.ID, t1.ID_TRANSPORTAUFTRAG_PRETRANSP , t1.ID_GEO_POSITION " &
                                         " FROM TRANSPORTAUFTRAG t " &
                                         " INNER JOIN TRANSPORTAUFTRAG t1 ON t1.ID_TRANSPORTAUFTRAG_PRETRANSP = t.ID " &
                                         " INNER JOIN LIEFERSCHEIN L ON L.ID_TRANSPORTAUFTRAG = t1.ID_TRANSPORTAUFTRAG_PRETRANSP " &
@@ -1336,14 +1340,14 @@ Public Class C_LogistikComm
                                                                                             "DATUM, " &
                                                                                             "DATUM_ANDERUNG, " &
                                                                                             "GEO) " &
+                                                            " OUTPUT INSERTED.ID " &
                                                             " SELECT " & C_LogistikDLL.ID_USER & ", " &
                                                                       C_LogistikDLL.ID_USER & ", " &
                                                                       "GETDATE(), " &
                                                                       "GETDATE(), " &
                                                                       "GEO " &
                                                             " FROM GEO_POSITION " &
-                                                            " WHERE ID = " & mainGeoPositionId & "; " &
-                                                            " SELECT SCOPE_IDENTITY()")
+                                                            " WHERE ID = " & mainGeoPositionId)
 
                         If V_NEW_GEO_POSITION.Rows.Count > 0 Then
                             Dim newGeoPositionId As Integer = CInt(V_NEW_GEO_POSITION.Rows(0)(0))
@@ -1486,8 +1490,8 @@ Public Class C_LogistikComm
 
                     'update Nummer - Detail - Lieferschein
                     Dim dT_Details As DataTable = DALLogistik.C_Data.Table(String.Format("select ID from LIEFERSCHEIN_DETAIL where ID_LIEFERSCHEIN =0{0} " &
-                                                                " order by  PROJEKT_NUMMER", IdKopf))
-                    ' Details are ordered by PROJEKT_NUMMER as text, so "_10" sorts before "_2".
+                                                                " order by  LEN(PROJEKT_NUMMER), PROJEKT_NUMMER", IdKopf))
+                    ' Details are ordered by PROJEKT_NUMMER length and then text, so "_2" sorts before "_10".
                     ' Each detail gets ORDNUNG i and PROJEKT_NUMMER "<number>_i", for example
                     ' "LS0007_1", "LS0007_2".
                     For i As Integer = 0 To dT_Details.Rows.Count - 1
