@@ -342,8 +342,10 @@ Partial Public Class ucZusTextRTF_edit
     End Sub
 
     Private Sub lbc_MouseMove(sender As Object, e As MouseEventArgs) Handles lbcTextbausteine.MouseMove
-        If e.Button = System.Windows.Forms.MouseButtons.Left AndAlso richEditGraphics IsNot Nothing Then
-            lbcTextbausteine.DoDragDrop(sender, DragDropEffects.Move)
+        If e.Button = System.Windows.Forms.MouseButtons.Left AndAlso richEditGraphics IsNot Nothing AndAlso lbcTextbausteine.Items.Count <> 0 AndAlso bbiSpeichern.Enabled Then
+            customDragDropTarget = True
+            lbcTextbausteine.DoDragDrop(If(CStr(lbcTextbausteine.SelectedItem), ""), DragDropEffects.Move)
+            customDragDropTarget = False
         End If
     End Sub
 
