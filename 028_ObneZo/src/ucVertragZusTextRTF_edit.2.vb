@@ -293,8 +293,10 @@ Partial Public Class ucVertragZusTextRTF_edit
     End Sub
 
     Private Sub lbc_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbcTextbausteine.MouseMove
-        If e.Button = Windows.Forms.MouseButtons.Left AndAlso richEditGraphics IsNot Nothing Then
-            lbcTextbausteine.DoDragDrop(sender, Windows.Forms.DragDropEffects.Copy)
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso richEditGraphics IsNot Nothing AndAlso lbcTextbausteine.Items.Count <> 0 AndAlso bbiSpeichern.Enabled Then
+            customDragDropTarget = True
+            lbcTextbausteine.DoDragDrop(If(CStr(lbcTextbausteine.SelectedItem), ""), Windows.Forms.DragDropEffects.Copy)
+            customDragDropTarget = False
         End If
     End Sub
 
