@@ -85,11 +85,12 @@ Partial Public Class F_BM_Map
                 File.Filter = "Bitmap|*.bmp|Jpeg|*.jpg|PNG|*.png"
                 File.FileName = "Polter Karte"
                 ' ToImage can return Nothing; then no file dialog is shown.
-                Dim map = MapControl.ToImage
-                If map IsNot Nothing AndAlso File.ShowDialog() = DialogResult.OK Then
-                    map.Save(File.FileName)
-                    LanviVo.C_MssgBox.Meldung("IN-GM-04{" + File.FileName + "}", LanviVo.ucMssgBoxTyp.Information, "", "")
-                End If
+                Using map = MapControl.ToImage
+                    If map IsNot Nothing AndAlso File.ShowDialog() = DialogResult.OK Then
+                        map.Save(File.FileName, If(File.FilterIndex = 1, System.Drawing.Imaging.ImageFormat.Bmp, If(File.FilterIndex = 2, System.Drawing.Imaging.ImageFormat.Jpeg, System.Drawing.Imaging.ImageFormat.Png)))
+                        LanviVo.C_MssgBox.Meldung("IN-GM-04{" + File.FileName + "}", LanviVo.ucMssgBoxTyp.Information, "", "")
+                    End If
+                End Using
             End Using
         Catch ex As Exception
             LanviVo.C_MssgBox.Meldung("FE-GM-01{" & vbNewLine & ex.Message + "}", LanviVo.ucMssgBoxTyp.Critical, "", "")
