@@ -163,6 +163,24 @@ Public Class AdrJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub Address_ClosedOnATabTheUserMayOnlyRead_ReleasesItsLock()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, ID_T_NATIONEN) VALUES (N'1001', N'FI', N'Fichte', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS_TREEVIEW SET SCHREIBEN = 0 WHERE ID_USERS = 1 AND TREEVIEW = N'ADR_TAB_JOURNAL'")
+        Dim locks As Func(Of Integer) = Function() DorlaVex.C_Data.Table("SELECT ID FROM LOCK_USERS WHERE ID_ADR = 1").Rows.Count
+        Dim heldOpen As Integer
+        Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(m, "ADR_KUNDE", 1, False),
+            Sub(f)
+                heldOpen = locks()
+                ' The user's click on the journal tab, the last before closing.
+                Tab(f, "xtpJournal")
+                f.xtcMain_Click(Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain"), EventArgs.Empty)
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("1 0", heldOpen & " " & locks())
+    End Sub
+
+    <Fact>
     Public Sub NewAddress_ItsLastCategoryUnticked_IsRefused()
         Dim refused As String = ""
         Dim failure = InAddress(Sub(m) Global.ObneZo.C_Main_TreeView.tsb_Neu(m, "ADR_KUNDE", 0),
