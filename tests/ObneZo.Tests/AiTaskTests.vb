@@ -468,4 +468,37 @@ Public Class AiTaskTests
         Assert.False(IsDBNull(DorlaVex.C_Data.Table("SELECT DATUM_READ FROM MESSAGE_USERS WHERE ID_USERS = " & idUser2).Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub Message_LinkedToTasksOfTwoUsers_IsInTheInboxOnceAsATask()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        ' The other user sends user 1 a message, linked to a task of each of them.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MESSAGE (ID_USERS, TEXT, IST_SYSTEM) VALUES (" & idUser2 & ", N'Polter 12 prüfen', 0)")
+        Dim idMessage = CInt(DorlaVex.C_Data.Table("SELECT MAX(ID) FROM MESSAGE").Rows(0)(0))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MESSAGE_USERS (ID_MESSAGE, ID_USERS) VALUES (" & idMessage & ", 1)")
+        For Each idUser In {1, idUser2}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFGABE (TITEL, ID_USERS, ID_USERS_AUFGABE) VALUES (N'Polter 12', " & idUser2 & ", " & idUser & ")")
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO AUFGABE_MESSAGE (ID_AUFGABE, ID_MESSAGE) SELECT MAX(ID), " & idMessage & " FROM AUFGABE")
+        Next
+
+        ' Both message windows, 017's and the main program's.
+        Dim inboxes As New List(Of System.Data.DataTable)
+        OnForm(Of CalneRio.F_Message)(Sub()
+                                          Dim f As New CalneRio.F_Message()
+                                          f.Run()
+                                          f.Dispose()
+                                      End Sub,
+            Sub(m) inboxes.Add(DirectCast(m("gcInbox").DataSource, System.Data.DataTable).Copy()))
+        OnForm(Of Global.ObneZo.F_Message)(Sub()
+                                               Dim f As New Global.ObneZo.F_Message()
+                                               f.Run()
+                                               f.Dispose()
+                                           End Sub,
+            Sub(m) inboxes.Add(DirectCast(m("gcInbox").DataSource, System.Data.DataTable).Copy()))
+        For Each inbox In inboxes
+            Dim row = inbox.Rows.Cast(Of System.Data.DataRow)().Single()
+            Assert.True(CBool(row("IST_AUFGABE")))
+        Next
+    End Sub
+
 End Class
