@@ -206,6 +206,7 @@ Partial Public Class F_WPV_Sortiment
                       {"LAENGE", ucnLange}, {"LAENGE_ZUGABE", ucnLangeZugabe}, {"DM_ZOPF", ucnDmZopf}, {"DM", ucnDM}, {"ERLOS", ucnDErlos}})
 
             RefreshGrid(MaxId)
+            bbiNeu.Tag = ""
             bolChange = True
 
             EnableButtons(True)
