@@ -205,13 +205,13 @@ Partial Public Class F_Waldpflegevertrag
                         .Columns(cou).Caption = ucnMenge.ValueCaption
                     Case "MENGE"
                         .Columns(cou).Caption = ucnMenge.ValueCaption
-                        CalbeTra.c_format.to_string("", "0.00")
+                        JalviVia.C_GridDX.gvColumnFormat(.Columns(cou), "0.00")
                     Case "EINNAHMEN"
                         .Columns(cou).Caption = ColString.Item("354")
-                        CalbeTra.c_format.to_string("", "0.00")
+                        JalviVia.C_GridDX.gvColumnFormat(.Columns(cou), "0.00")
                     Case "AUSGABEN"
                         .Columns(cou).Caption = ColString.Item("355")
-                        CalbeTra.c_format.to_string("", "0.00")
+                        JalviVia.C_GridDX.gvColumnFormat(.Columns(cou), "0.00")
                     Case "DOC_FILENAME"
                         .Columns(cou).Caption = ColString.Item("612")
                     Case Else
