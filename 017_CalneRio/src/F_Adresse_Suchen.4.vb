@@ -168,9 +168,8 @@ Partial Public Class F_Adresse_Suchen
                     ' focused.
                     gvAdresse.FocusedRowHandle = rowHandle
                     gvAdresse.SelectRow(rowHandle)
-                    ' This only runs when the list splits into exactly two entries, e.g. "5,9".
-                    ' Then the matched row is also scrolled to the top.
-                    If UBound(myArray) = 1 Then
+                    ' With a single ID the matched row is also scrolled to the top.
+                    If UBound(myArray) = 0 Then
                         gvAdresse.TopRowIndex = rowHandle
                         gvAdresse.FocusedRowHandle = rowHandle
                     End If
