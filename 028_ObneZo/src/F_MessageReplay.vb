@@ -65,11 +65,11 @@ Public Class F_MessageReplay
             bolChange = False
             Me.Close()
         ElseIf Object.Equals(e.ElementId, "btnOK") OrElse e.ParentHasId("btnOK") Then
-            ' An empty reply sends nothing, yet OK still returns True.
+            ' An empty reply sends nothing, and OK then returns False.
             If Not meText.Text = "" Then
                 C_Message.ReplayMessage(meText.Text, item.ID)
+                bolChange = True
             End If
-            bolChange = True
 
             Me.Close()
         End If
