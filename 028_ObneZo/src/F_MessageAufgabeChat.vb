@@ -48,9 +48,9 @@ Public Class F_MessageAufgabeChat
         Dim sbHTML As New Text.StringBuilder()
         Dim rowCount As Integer = 0
 
-        ' The MESSAGE_USERS join is limited to the current user, so DATUM_READ and
-        ' USERS_MESSAGE_ID describe only that user's read record. Ordering by message date lists
-        ' the thread oldest first.
+        ' The MESSAGE_USERS join is limited to the current user, so USERS_MESSAGE_ID describes
+        ' only that user's record. DATUM_READ is the earliest read date among the recipients.
+        ' Ordering by message date lists the thread oldest first.
         Dim myDaTa As DataTable = DorlaVex.C_Data.Table(String.Format("SELECT 
                             AM.ID,
                             AM.ID_AUFGABE,
@@ -62,7 +62,8 @@ Public Class F_MessageAufgabeChat
                             M.TEXT,
                             M.DATUM AS DATUM_MESSAGE,
                             M.ID_MESSAGE_REPLY,
-                            MU.DATUM_READ,
+                            (SELECT MIN(MR.DATUM_READ) FROM MESSAGE_USERS MR
+                                WHERE MR.ID_MESSAGE = M.ID AND MR.ID_USERS <> M.ID_USERS) AS DATUM_READ,
                             MU.ID_USERS AS USERS_MESSAGE_ID,
         	                UM.KURZ AS USERS_MESSAGE_NAME 
                         FROM AUFGABE_MESSAGE AM
@@ -86,7 +87,7 @@ Public Class F_MessageAufgabeChat
             Dim senderName As String = If(IsDBNull(row("USERS_CREATE_NAME")), "Benutzer", row("USERS_CREATE_NAME").ToString())
             Dim messageText As String = If(IsDBNull(row("TEXT")), "", row("TEXT").ToString())
             Dim sentDate As String = CDate(row("DATUM_MESSAGE")).ToString("dd.MM.yyyy HH:mm")
-            ' A message counts as read only when a read date exists for the current user.
+            ' A message counts as read once a recipient has a read date.
             Dim isRead As Boolean = Not IsDBNull(row("DATUM_READ"))
 
             ' Escape HTML v texte správy
