@@ -216,6 +216,21 @@ Public Class SettingsJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub ProductsCatalogue_AProductWithoutNetOrGrossOpened_ShowsGross()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Brennholz', NULL)")
+        Dim lang As String = "", nettoBrutto As Integer = -1
+        Dim failure = OnForm(Of CalneRio.F_Warenkatalog)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "WARENKATALOG", 1, False),
+            Sub(f)
+                lang = Field(Of Object)(f, "uctLang").Value
+                nettoBrutto = Field(Of DevExpress.XtraEditors.RadioGroup)(f, "rgNettoBrutto").SelectedIndex
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal("Brennholz", lang)
+        Assert.Equal(1, nettoBrutto)
+    End Sub
+
+    <Fact>
     Public Sub MachineLog_AMachineWithItsProductSavedFromItsNode_ATakenNumberRefused()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Maschinenstunde', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MASCHINENBUCH (NUMMER, NAME) VALUES (N'M-1', N'Harvester')")
