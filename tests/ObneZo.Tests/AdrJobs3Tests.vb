@@ -229,6 +229,32 @@ Public Class AdrJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub Calendar_AnAppointmentForTheLevelAboveSavedAgain_KeepsItsLevel()
+        Dim failures = InMainWindow(Function(m)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
+                                        Dim f = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
+                                        WithSteps(Sub() Field(Of DevExpress.XtraScheduler.SchedulerControl)(f, "SchedulerControl1").CreateNewAppointment(),
+                                                  StepOn(Of CalneRio.F_SchedulerNote)(Sub(w)
+                                                                                          Field(Of Control)(w, "tbSubject").Text = "Holzverkauf Revier Nord"
+                                                                                          Field(Of CheckBox)(Field(Of Object)(w, "uccPrivate"), "cbValue").Checked = False
+                                                                                          Field(Of CheckBox)(Field(Of Object)(w, "uccAclUp"), "cbValue").Checked = True
+                                                                                          Field(Of Button)(w, "btnOk").PerformClick()
+                                                                                      End Sub))
+                                        f.Close()
+                                        ' Opened again and saved unchanged.
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "CALENDAR", False)
+                                        Dim again = Application.OpenForms.OfType(Of CalneRio.F_Scheduler)().Single()
+                                        Dim apt = Field(Of DevExpress.XtraScheduler.SchedulerStorage)(again, "SchedulerStorage1").Appointments.Single()
+                                        WithSteps(Sub() Field(Of DevExpress.XtraScheduler.SchedulerControl)(again, "SchedulerControl1").ShowEditAppointmentForm(apt),
+                                                  StepOn(Of CalneRio.F_SchedulerNote)(Sub(w) Field(Of Button)(w, "btnOk").PerformClick()))
+                                        again.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Assert.True(CBool(DorlaVex.C_Data.Table("SELECT ACL_UP FROM SCH_APPOINTMENTS").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub Calendar_AnAppointmentWithNoUserTicked_IsRefused()
         Dim shown As String = ""
         Dim failures = InMainWindow(Function(m)
