@@ -24,7 +24,10 @@ Partial Public Class F_ZusTexte
         Dim F_InputBox As New F_InputBox
         Do
             If Not F_InputBox.Run("", CStr(ColString.Item("3171")) & ":", strSchabloneName, "") OrElse
-               strSchabloneName = "" Then Exit Sub
+               strSchabloneName = "" Then
+                F_InputBox.Dispose()
+                Exit Sub
+            End If
             ' Names over 40 characters ask again, as in Speichern unter.
             If Not Len(strSchabloneName) > 40 Then Exit Do
             Meldung("IN-GL-39{40}", ucMssgBoxTyp.OK, "", "")
