@@ -83,6 +83,11 @@ Public Class MessageManager
 					Threading.Thread.Sleep(100)
 					currentRetry += 1
 				End While
+				' A worker that is still busy stops on its own next check; a fresh one takes over
+				If Instance.backgroundWorker.IsBusy Then
+					Instance.backgroundWorker = New System.ComponentModel.BackgroundWorker() With {.WorkerSupportsCancellation = True}
+					AddHandler Instance.backgroundWorker.DoWork, AddressOf Instance.BackgroundWorker_DoWork
+				End If
 				Instance.CloseAllAlerts()
 				SyncLock Instance.queueLock
 					Instance.messageQueue.Clear()
@@ -135,7 +140,8 @@ Public Class MessageManager
 	' Private functions
 	'----------------------------------------------------------------------------------------------------------
 	Private Sub BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
-        While Not backgroundWorker.CancellationPending
+        Dim worker = DirectCast(sender, System.ComponentModel.BackgroundWorker)
+        While Not worker.CancellationPending
             Try
 				' Exceptions are swallowed so that one failed poll does not end the polling loop.
 				CheckForMessage()
@@ -148,6 +154,7 @@ Public Class MessageManager
 	End Sub
 
 	Private Sub CheckForMessage()
+		Dim nextItem As MessageItem = Nothing
 		SyncLock queueLock
 			' Prüfen, ob ein Formular aktiv ist; wenn ja, keine neue Nachricht anzeigen
 			If Not isFormActive AndAlso Not _isPaused Then
@@ -159,8 +166,7 @@ Public Class MessageManager
 				' At most one message is shown per poll, so with a 5 s wait, three queued items
 				' take about 15 s.
 				If messageQueue.Count > 0 Then
-					Dim nextItem = messageQueue.Dequeue()
-					ShowMessage(nextItem)
+					nextItem = messageQueue.Dequeue()
 				Else
                     ' With an empty queue, a reload happens only when at least waitSecond × 2 = 10
                     ' s have passed since the last load.
@@ -171,6 +177,9 @@ Public Class MessageManager
                 End If
 			End If
 		End SyncLock
+		If nextItem IsNot Nothing Then
+			ShowMessage(nextItem)
+		End If
 	End Sub
 	'----------------------------------------------------------------------------------------------------------
 	' Public functions
