@@ -44,9 +44,8 @@ Public Class T_LANDKREIS_ViewModel
 
     Public Overridable ReadOnly Property ReadOnly_ID As Boolean
         Get
-            ' The ID is editable only for a record being created. Outside edit mode it counts as
-            ' not read-only.
-            Return If(IsEditMode, Not IsNewItem, False)
+            ' The ID is editable only for a record being created.
+            Return If(IsEditMode, Not IsNewItem, True)
         End Get
 
     End Property
