@@ -40,7 +40,7 @@ Public Class T_KAT_ADRESSE_ViewModel : Inherits FrmBaseViewModel
     Public Overridable ReadOnly Property ReadOnly_ID As Boolean
         Get
             ' The ID can only be edited while a new entry is being created.
-            Return If(IsEditMode, Not IsNewItem, False)
+            Return If(IsEditMode, Not IsNewItem, True)
         End Get
     End Property
 
