@@ -43,6 +43,8 @@ Partial Public Class ucAdr1
             ' district is not set in this branch.
             If DtL.Rows(0)("ID_T_BUNDESLAND").ToString() = "" Then
                 uchBundesland.ValueID = ""
+                uchBundesland.Value = ""
+                uchBundesland.ValueLong = ""
                 uchBundesland_ValueChanged()
             Else
                 uchBundesland.ValueID = DtL.Rows(0)("ID_T_BUNDESLAND").ToString()
