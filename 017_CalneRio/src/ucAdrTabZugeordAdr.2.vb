@@ -277,7 +277,13 @@ Partial Public Class ucAdrTabZugeordAdr
         _IsChanged = True
         ' This check runs after the row is already written. When it fails, the buttons stay in
         ' edit mode and 0 is returned.
-        If C_Adr.RunCustSpeichernPruf(Me.IdAdr, Me.AdrTab) = False Then Return 0
+        If C_Adr.RunCustSpeichernPruf(Me.IdAdr, Me.AdrTab) = False Then
+            Me.bbiNeu.Tag = ""
+            EnableButtons(True)
+            RefreshData(intResult)
+            EnableButtons(False)
+            Return 0
+        End If
 
         EnableButtons(True)
         ' Buttons go back to browse mode first; otherwise BeforeLeaveRow would block the focus
