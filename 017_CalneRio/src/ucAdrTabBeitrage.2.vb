@@ -302,7 +302,13 @@ Partial Public Class ucAdrTabBeitrage
         _IsChanged = True
         ' This custom check runs after the data is already written, so a failure returns 0 while
         ' the saved values stay and the buttons stay in edit mode.
-        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then Return 0
+        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then
+            bbiNeu.Tag = ""
+            EnableButtons(True)
+            RefreshData(ID_Key)
+            EnableButtons(False)
+            Return 0
+        End If
         EnableButtons(True)
         ' Reloading with the saved ID puts focus back on that row.
         RefreshData(ID_Key)
