@@ -291,7 +291,13 @@ Partial Public Class ucAdrTabGebuhren
 
         ' At this point the entry and the parent's change date are already written. Returning 0
         ' here only leaves the tab in edit mode.
-        If C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) = False Then Return 0
+        If C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) = False Then
+            bbiNeu.Tag = ""
+            EnableButtons(True)
+            RefreshData(CInt(lid_Item))
+            EnableButtons(False)
+            Return 0
+        End If
 
         EnableButtons(True)
         ' Reloading with the saved ID refocuses that row, including a newly inserted one.
