@@ -253,7 +253,13 @@ Partial Public Class ucAdrTabFoerderung
         _IsChanged = True 'für Changelog prüfen
 
         ' Returning 0 here also comes after the data has been written.
-        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then Return 0 'allgemeine Prüfung durchführen
+        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then 'allgemeine Prüfung durchführen
+            bbiNeu.Tag = ""
+            EnableButtons(True)
+            RefreshData(id_foerderung)
+            EnableButtons(False)
+            Return 0
+        End If
 
         EnableButtons(True)
         RefreshData(id_foerderung)
