@@ -239,7 +239,12 @@ Partial Public Class ucAdrTabQuasator
         _IsChanged = True
         bbiNeu.Tag = ""
 
-        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then Return 0
+        If Not C_Adr.RunCustSpeichernPruf(IdAdr, AdrTab) Then
+            EnableButtons(True)
+            RefreshData(pId)
+            EnableButtons(False)
+            Return 0
+        End If
 
         EnableButtons(True)
         RefreshData(pId)
