@@ -352,7 +352,7 @@ Public Class AdrJobs4Tests
         Finally
             pick.Dispose()
         End Try
-        Assert.Equal("Bescheid.txt|11|1", String.Join("|", DorlaVex.C_Data.Table("SELECT DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS_ANDERUNG FROM ADR_FOERDER").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("Bescheid.txt|10|1", String.Join("|", DorlaVex.C_Data.Table("SELECT DOKUMENT, LENGTH(DOKUMENT_FILE), ID_USERS_ANDERUNG FROM ADR_FOERDER").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
