@@ -229,6 +229,20 @@ Public Class AdrJobs4Tests
     End Sub
 
     <Fact>
+    Public Sub DistrictsTab_AnEditedShare_IsSavedOnTheAddressesOwnRow()
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_ADR_WB, ID_T_GEMARKUNG, ANTEIL) VALUES (2, 1, 30), (1, 1, 40)") ' another owner's share first
+        Dim shown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
+                                                           AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                                                           Value(uc, "ucnGemarkungAnteil", "50")
+                                                           AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                       End Sub)
+        Assert.True(shown = "", shown)
+        Assert.Equal("2;30|1;50", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_WB, ANTEIL FROM ADR_GEMARKUNGEN ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ";" & CInt(r(1)))))
+    End Sub
+
+    <Fact>
     Public Sub DistrictsTab_PrintPreview_ShowsTheDistricts()
         Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the tab's map
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
