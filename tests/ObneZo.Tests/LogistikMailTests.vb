@@ -279,6 +279,14 @@ Public Class LogistikMailTests
     End Sub
 
     <Fact>
+    Public Sub FreeObject_TwoPointsAddedOnItsMap_EachGetsItsOwnPosition()
+        HochstandType()
+        ' As the map's add button hands the drawn points on.
+        CalneRio.c_geo_typ_object.GeoObject_Save("POINT", 0, New List(Of ZenroRa.C_GmapPoint) From {New ZenroRa.C_GmapPoint(1, "Nord", 47.99, 7.85), New ZenroRa.C_GmapPoint(2, "Sued", 47.98, 7.86)}, 1, "GTO_HOCHSTAND")
+        Assert.Equal("Nord|Sued", String.Join("|", DorlaVex.C_Data.Table("SELECT K.BESCHREIBUNG FROM GEO_GTO_KARTE K JOIN GEO_POSITION P ON P.ID = K.ID_GEO_POSITION ORDER BY P.ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub FreeObject_OnItsTypesMap_ItsGeometryDeleted_AnotherTypesObjectWithTheSameIdKeepsItsOwn()
         HochstandType()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'FREIOBJEKTE_GTO_HOCHSTAND', 1, 1)")
