@@ -231,6 +231,28 @@ Public Class SettingsJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub ProductsCatalogue_TwoDocumentsDroppedAtOnce_TakeTheNextPlaces()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "wk-docs-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Dim files = {IO.Path.Combine(dir, "Datenblatt.txt"), IO.Path.Combine(dir, "Zertifikat.txt")}
+        For Each file In files
+            IO.File.WriteAllText(file, "Inhalt")
+        Next
+        Dim failure = OnForm(Of CalneRio.F_Warenkatalog)(
+            Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "WARENKATALOG", 0),
+            Sub(f)
+                Field(Of Object)(f, "uctLang").Value = "Hackschnitzel"
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiSpeichern").PerformClick()
+                Dim grid = Field(Of Control)(f, "gcKopfDoc")
+                Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {e})
+            End Sub)
+        IO.Directory.Delete(dir, True)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal("Datenblatt.txt 1|Zertifikat.txt 2", String.Join("|", DorlaVex.C_Data.Table("SELECT DOKUMENT, ORDNUNG FROM WARENKATALOG_DOKUMENTE ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CInt(r(1)))))
+    End Sub
+
+    <Fact>
     Public Sub MachineLog_AMachineWithItsProductSavedFromItsNode_ATakenNumberRefused()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Maschinenstunde', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MASCHINENBUCH (NUMMER, NAME) VALUES (N'M-1', N'Harvester')")
