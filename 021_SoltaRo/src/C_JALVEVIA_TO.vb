@@ -126,10 +126,10 @@ Public Class C_JALVEVIA_TO : Inherits C_JALVEVIABase
         Dim tmpJalveviaData As FNDS = fileJALVEVIA.DS(0)
         Dim jalveviaFileId As Integer = 0
         Dim jalveviaDataID As Integer = 0
+        Dim importFailed As Boolean = False
 
         ' Any exception ends the loop and goes to StrErrMessage. Rows inserted before the failure
-        ' stay in the database and in List_ID_JALVEVIA_File. The return value still reflects the last
-        ' file ID reached, so a partial import can return True.
+        ' stay in the database and in List_ID_JALVEVIA_File, and the function returns False.
         Try
             ' Each status in the file gets its own JALVEVIA_FILE and JALVEVIA_TRANSPORT_ORDER row, and
             ' statuses already stored are skipped. With no statuses, or only duplicates, nothing
@@ -276,12 +276,13 @@ Public Class C_JALVEVIA_TO : Inherits C_JALVEVIABase
             Next
         Catch ex As Exception
             StrErrMessage = $"Fehler in TO [InsertIntoJALVEVIA]{vbNewLine}" & ex.Message
+            importFailed = True
         End Try
         ' After the loop these hold the IDs of the last inserted status only. They stay 0 when
         ' nothing was inserted.
         ID_JALVEVIA_File = jalveviaFileId
         ID_JALVEVIA_TABLE = jalveviaDataID
-        Return jalveviaFileId <> 0
+        Return jalveviaFileId <> 0 AndAlso Not importFailed
     End Function
     ''' <summary>
     ''' get data from table and insert to JALVEVIA
