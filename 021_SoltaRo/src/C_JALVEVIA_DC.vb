@@ -109,6 +109,7 @@ Public Class C_JALVEVIA_DC
 		Dim tmpId_JALVEVIA_TABLE As Integer = 0
 		Dim jalveviaDS As EntityJALVEVIA.FNDS = fileJALVEVIA.DS(0)
 		Dim c As Integer
+		Dim importFailed As Boolean = False
 
 		Try
 			' One JALVEVIA_FILE row and one JALVEVIA_DELIVERY_CONFIRMATION row are written per status not
@@ -239,15 +240,16 @@ Public Class C_JALVEVIA_DC
 
 		Catch ex As Exception
 			' Errors are not rethrown: the loop stops and rows written for earlier statuses stay.
-			' The return value can still be True if an earlier status was inserted.
+			' The function then returns False, even if an earlier status was inserted.
 			StrErrMessage = "Fehler in DC [InsertIntoJALVEVIA]" & vbCrLf & ex.Message
+			importFailed = True
 		End Try
 		' Set after the Try, so both IDs hold the last status actually inserted. List_ID_JALVEVIA_File
 		' holds all of them.
 		ID_JALVEVIA_File = JalveviaFileID
 		ID_JALVEVIA_TABLE = tmpId_JALVEVIA_TABLE
 
-		Return JalveviaFileID <> 0
+		Return JalveviaFileID <> 0 AndAlso Not importFailed
 	End Function
 
 	''' <summary>
