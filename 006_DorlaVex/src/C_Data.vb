@@ -276,11 +276,11 @@ Partial Public Class C_Data
         Dim value As Decimal?
         ' An empty string is sent as NULL. Precision is also passed as the parameter size.
         If _value = "" Then value = Nothing Else value = CDec(_value)
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, Precision, Scale, nameOfPar, Data.DataRowVersion.Current, value)
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, Precision, Scale, nameOfPar, Data.DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
         Return par
     End Function
     Public Shared Function ParBindDate(nameOfPar As String, value As DateTime?) As SqlParameter
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, value)
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, Data.DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
         Return par
     End Function
     Public Shared Function ParBindDateTime(nameOfPar As String, value As DateTime?) As SqlParameter
