@@ -272,7 +272,7 @@ Friend Class C_Data
             retVal = CDec(_value)
         End If
 
-        Dim param_Selling As New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, Precision, Scale, nameOfPar, DataRowVersion.Current, retVal)
+        Dim param_Selling As New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, ParameterDirection.Input, True, Precision, Scale, nameOfPar, DataRowVersion.Current, If(retVal.HasValue, CObj(retVal.Value), CObj(DBNull.Value)))
 
         Return param_Selling
     End Function
@@ -285,7 +285,7 @@ Friend Class C_Data
     ''' <returns>null wenn min-Date oder null</returns>
     ''' <remarks></remarks>
     Public Shared Function ParBindDate(nameOfPar As String, [value] As Date?) As SqlParameter
-        Dim Par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Dim Par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
         Return Par
     End Function
 
