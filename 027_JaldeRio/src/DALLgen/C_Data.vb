@@ -277,11 +277,11 @@ Friend Class C_Data
         Return New SqlParameter(nameOfPar, SqlDbType.Decimal, Precision, _
                                ParameterDirection.Input, True, _
                                Precision, Scale, nameOfPar, _
-                              DataRowVersion.Current, value)
+                              DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
     End Function
     Public Shared Function ParBindDate(ByVal nameOfPar As String, ByVal value As Nullable(Of DateTime)) As SqlParameter
         'Date Par Value
-        Return New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Return New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
     End Function
     Public Shared Function ParBindDateTime(ByVal nameOfPar As String, ByVal value As Nullable(Of DateTime)) As SqlParameter
         Dim dbNullValue As Object = DBNull.Value
