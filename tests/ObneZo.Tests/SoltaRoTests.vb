@@ -112,4 +112,26 @@ Public Class SoltaRoTests
         Assert.Equal("<html><body>Lieferschein LS-0815 vom 05.03.2024, {UNBEKANNT}</body></html>", mail.MailBody)
         Assert.Equal("text/html", mail.MailBodyView.ContentType.MediaType)
     End Sub
+
+    <Fact>
+    Public Sub DeliveryNote_Numbered_ItsDetailsAreRenumberedInTheirOrder()
+        Exec("INSERT INTO EINST_NR (MODUL, FORMATNR, MANUELL, STANDART) VALUES (N'LIEFERSCHEIN', N'LS-XXX', 0, 1)")
+        For i As Integer = 1 To 11
+            Exec("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, PROJEKT_NUMMER) VALUES (1, N'LS-0815_" & i & "')")
+        Next
+
+        Dim nr As String = C_LogistikComm.generateNewLieferscheinNummer(1)
+
+        Assert.NotEqual("", nr)
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Dim rows As New List(Of String)
+            Using r = New SqlCommand("SELECT ORDNUNG, PROJEKT_NUMMER FROM LIEFERSCHEIN_DETAIL ORDER BY ID", c).ExecuteReader()
+                While r.Read()
+                    rows.Add(r(0).ToString & "|" & r(1).ToString)
+                End While
+            End Using
+            Assert.Equal(Enumerable.Range(1, 11).Select(Function(i) i & "|" & nr & "_" & i).ToArray(), rows.ToArray())
+        End Using
+    End Sub
 End Class
