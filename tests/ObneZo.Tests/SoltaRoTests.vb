@@ -134,4 +134,26 @@ Public Class SoltaRoTests
             Assert.Equal(Enumerable.Range(1, 11).Select(Function(i) i & "|" & nr & "_" & i).ToArray(), rows.ToArray())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AppConfiguration_ImportedAgainIntoItsHeader_ReplacesItsTexts()
+        Dim file As String = Path.Combine(_dir, "CONFIG.xml")
+        Dim configId As Integer = 0
+        For Each shown In {"Fertig", "Erledigt"}
+            IO.File.WriteAllText(file, "<MIDETOR><CONFIG_VERSION>3</CONFIG_VERSION><LOCALISATION>" &
+                                 "<STRING><NAME>BTN_OK</NAME><TEXT>" & shown & "</TEXT></STRING></LOCALISATION></MIDETOR>")
+            Assert.True(New C_LogistikAppConfig().ImportConfig(file, 0, configId))
+        Next
+
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Dim texts As New List(Of String)
+            Using r = New SqlCommand("SELECT NAME, TEXT FROM JALVEVIA_APP_KONFIG_TEXT WHERE ID_JALVEVIA_APP_KONFIG_KOPF = " & configId, c).ExecuteReader()
+                While r.Read()
+                    texts.Add(r(0).ToString & "=" & r(1).ToString)
+                End While
+            End Using
+            Assert.Equal({"BTN_OK=Erledigt"}, texts.ToArray())
+        End Using
+    End Sub
 End Class
