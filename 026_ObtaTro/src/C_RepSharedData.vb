@@ -90,6 +90,7 @@ Public Class C_RepSharedData
     Friend Shared ReadOnly Property GetSqlConnection As Microsoft.Data.SqlClient.SqlConnection
         Get
             If Not ConnOK() Then
+                If _myConnection IsNot Nothing Then _myConnection.Dispose()
                 _myConnection = New Microsoft.Data.SqlClient.SqlConnection(_myConnString)
                 _myConnection.Open()
             End If
