@@ -156,4 +156,28 @@ Public Class SoltaRoTests
             Assert.Equal({"BTN_OK=Erledigt"}, texts.ToArray())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Waybill_WithATypedTakeoverTime_StoresTheTime()
+        Dim file As String = Path.Combine(_dir, "FB4711_20.xml")
+        IO.File.WriteAllText(file, "<NewDataSet><xs:schema id=""NewDataSet"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"">" &
+            "<xs:element name=""NewDataSet"" msdata:IsDataSet=""true""><xs:complexType><xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" &
+            "<xs:element name=""frachtbriefe""><xs:complexType><xs:sequence>" &
+            "<xs:element name=""original_filename"" type=""xs:string"" minOccurs=""0"" /><xs:element name=""absender"" type=""xs:string"" minOccurs=""0"" />" &
+            "<xs:element name=""uebernahmestelle"" minOccurs=""0"" maxOccurs=""unbounded""><xs:complexType><xs:sequence>" &
+            "<xs:element name=""uebernahmezeitpunkt"" type=""xs:dateTime"" minOccurs=""0"" /></xs:sequence></xs:complexType></xs:element>" &
+            "</xs:sequence></xs:complexType></xs:element></xs:choice></xs:complexType></xs:element></xs:schema>" &
+            "<frachtbriefe><original_filename>FB-4711</original_filename><absender>Bahn</absender>" &
+            "<uebernahmestelle><uebernahmezeitpunkt>2026-05-04T10:30:00</uebernahmezeitpunkt></uebernahmestelle></frachtbriefe></NewDataSet>")
+
+        Dim imp As New C_CIM_FB_Imp
+        Assert.True(imp.Import_Frachtbrief(file), imp.StrErrMessage)
+
+        Using c As New SqlConnection(_connStr)
+            c.Open()
+            Dim stored = New SqlCommand("SELECT uebernahmezeitpunkt FROM FB_uebernahmestelle WHERE ID_FB_frachtbriefe = 1", c).ExecuteScalar()
+            Assert.False(IsDBNull(stored))
+            Assert.Equal(New Date(2026, 5, 4, 10, 30, 0), Date.Parse(stored.ToString, Globalization.CultureInfo.InvariantCulture))
+        End Using
+    End Sub
 End Class
