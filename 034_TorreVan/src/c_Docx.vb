@@ -1346,6 +1346,9 @@ Public Class C_Docx
         For i As Integer = 0 To documentBody.ChildElements.Count - 1 'Liste über alle Elemente
             Select Case documentBody.ChildElements(i).GetType().Name
                 Case "Paragraph"
+                    If CType(documentBody.ChildElements(i), Paragraph).ParagraphProperties Is Nothing Then
+                        CType(documentBody.ChildElements(i), Paragraph).ParagraphProperties = New ParagraphProperties
+                    End If
                     With CType(documentBody.ChildElements(i), Paragraph).ParagraphProperties
                         ' Paragraphs that already have a style keep it. Only body-level
                         ' paragraphs are changed; tables are left as they are.
@@ -1365,7 +1368,7 @@ Public Class C_Docx
         Dim tImg As Image = Image.FromStream(New IO.MemoryStream(pFileData, 0, pFileData.Length))
         Dim pWidth As Integer = tImg.Width / tImg.HorizontalResolution * 914400
         Dim pHeight As Integer = tImg.Height / tImg.VerticalResolution * 914400
-        tImg = Nothing
+        tImg.Dispose()
         ' The image part is added to the footer part, and its relationship id comes from that
         ' same part, because a drawing's embed id is resolved against the part that holds the
         ' drawing. A body-level id would not resolve inside the footer.
@@ -1390,7 +1393,7 @@ Public Class C_Docx
         ' resolution. For example, 960 px at 96 dpi gives 10 inches, which is 9144000 EMU.
         Dim pWidth As Integer = tImg.Width / tImg.HorizontalResolution * 914400
         Dim pHeight As Integer = tImg.Height / tImg.VerticalResolution * 914400
-        tImg = Nothing
+        tImg.Dispose()
 
         '--- Checken, ob Auto-Fit erfolgen muss.
         Dim tPageWitdh As Double = 0
@@ -1455,7 +1458,7 @@ Public Class C_Docx
         Dim tImg As Image = Image.FromStream(New IO.MemoryStream(pFileData, 0, pFileData.Length))
         Dim pWidth As Integer = tImg.Width / tImg.HorizontalResolution * 914400
         Dim pHeight As Integer = tImg.Height / tImg.VerticalResolution * 914400
-        tImg = Nothing
+        tImg.Dispose()
 
         ' pScale is a percentage of the image's natural size: 50 halves both sides, and 200
         ' doubles them.
@@ -1478,7 +1481,7 @@ Public Class C_Docx
         '-----------------------
 
         Dim tRunProperties As New RunProperties
-        tRunProperties.Append(New OpenXmlElement() {New FontSize With {.Val = _TableFontSize}})
+        tRunProperties.Append(New OpenXmlElement() {New FontSize With {.Val = _TableFontSize * 2}})
 
         Dim tmpRunSimpleField(0) As OpenXmlElement
         tmpRunSimpleField(0) = New DW.Inline(New OpenXmlElement() {
@@ -1517,7 +1520,7 @@ Public Class C_Docx
         ttParagraphProps.Append(New OpenXmlElement() {New Justification With {.Val = JustificationValues.Center}})
         tTablePaNo1.Append(New OpenXmlElement() {ttParagraphProps})
         Dim ttRunDrawing As New Run(New OpenXmlElement() {tDrawing})
-        ttRunDrawing.Append(New OpenXmlElement() {tRunProperties})
+        ttRunDrawing.PrependChild(tRunProperties)
         tTablePaNo1.Append(New OpenXmlElement() {ttRunDrawing})
 
         '--- Alles in das TableCell einfügen -----
