@@ -2,7 +2,7 @@ Imports DocumentFormat.OpenXml.Packaging
 Imports DocumentFormat.OpenXml.Spreadsheet
 Public Class C_ExcelReader
     Public Sub GetSheetvalue(ByVal docName As String, ByVal ResultFile As String)
-        Dim ExcelStreamWriter As System.IO.StreamWriter = System.IO.File.CreateText(ResultFile)
+        Using ExcelStreamWriter As System.IO.StreamWriter = System.IO.File.CreateText(ResultFile)
         Using spreadDoc As SpreadsheetDocument = SpreadsheetDocument.Open(docName, False)
             Dim bookPart As WorkbookPart = spreadDoc.WorkbookPart
             Dim foundSheet As Sheet = bookPart.Workbook.Descendants(Of Sheet)().Where(Function(s) s.Name = "ABIES").FirstOrDefault()
@@ -19,10 +19,10 @@ Public Class C_ExcelReader
                     Dim sheetRows As SheetData = ws.GetFirstChild(Of SheetData)()
                     For i As Integer = 0 To sheetRows.ChildElements.Count - 1
                         Dim lCell As List(Of Cell) = sheetRows.ChildElements(i).Elements(Of Cell)().ToList()
-                        ' lCell(4) is the fifth stored cell in the row, so a row with fewer stored
-                        ' cells throws. From the fifth row element on, rows where that cell is
-                        ' empty are skipped. The first four rows are always written.
-                        If (IsNothing(lCell(4).CellValue)) Then rstr = "" Else rstr = lCell(4).CellValue.Text
+                        ' lCell(4) is the fifth stored cell in the row; a row with fewer stored
+                        ' cells counts as empty there. From the fifth row element on, rows where
+                        ' that cell is empty are skipped. The first four rows are always written.
+                        If lCell.Count < 5 OrElse IsNothing(lCell(4).CellValue) Then rstr = "" Else rstr = lCell(4).CellValue.Text
 
                         If i >= 4 AndAlso rstr = "" Then
                             Continue For
@@ -42,10 +42,10 @@ Public Class C_ExcelReader
             End If
         End Using
         ExcelStreamWriter.Close()
-        ExcelStreamWriter.Dispose()
+        End Using
     End Sub
     Public Sub GetSheetHarvester(ByVal docName As String, ByVal ResultFile As String)
-        Dim ExcelStreamWriter As System.IO.StreamWriter = System.IO.File.CreateText(ResultFile)
+        Using ExcelStreamWriter As System.IO.StreamWriter = System.IO.File.CreateText(ResultFile)
         Dim sName As String
         Using spreadDoc As SpreadsheetDocument = SpreadsheetDocument.Open(docName, False)
             Dim bookPart As WorkbookPart = spreadDoc.WorkbookPart
@@ -85,10 +85,10 @@ Public Class C_ExcelReader
 
                             sName = ""
                             ' Cells come from a list of stored cells, so index 1 to 24 means the
-                            ' 2nd to 25th cells present in the row, not fixed columns. Every row
-                            ' needs at least 25 stored cells.
+                            ' 2nd to 25th cells present in the row, not fixed columns. Cells a
+                            ' row does not store are written empty.
                             For x As Integer = 1 To 24
-                                result = RetValueCell(bookPart, lCell(x))
+                                result = RetValueCell(bookPart, If(x < lCell.Count, lCell(x), Nothing))
                                 ' x is never 0 here, so each written line begins with a tab.
                                 sName = sName & IIf(x = 0, "", vbTab) & result.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
                             Next
@@ -99,7 +99,7 @@ Public Class C_ExcelReader
             End If
         End Using
         ExcelStreamWriter.Close()
-        ExcelStreamWriter.Dispose()
+        End Using
     End Sub
 
     Private Function RetValueCell(ByRef wbPart As WorkbookPart, ByRef theCell As Cell) As String
@@ -111,9 +111,13 @@ Public Class C_ExcelReader
                     sValue = theCell.CellValue.Text
                 End If
             Else
-                ' Only String and SharedString types are read. Boolean, inline and other typed
+                ' String, SharedString, Boolean and inline string types are read. Other typed
                 ' cells come back as "".
                 Select Case theCell.DataType.Value
+                    Case CellValues.Boolean
+                        If Not theCell.CellValue Is Nothing Then sValue = theCell.CellValue.Text
+                    Case CellValues.InlineString
+                        If Not theCell.InlineString Is Nothing Then sValue = theCell.InlineString.InnerText
                     Case CellValues.String
                         sValue = theCell.CellValue.Text
                     Case CellValues.SharedString
