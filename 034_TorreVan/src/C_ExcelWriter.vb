@@ -225,7 +225,7 @@ Partial Public Class C_ExcelWriter
                 AddPartXml(workbookpart1, String.Format("<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?> <workbook  " &
                                                         " xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""   " &
                                                          "xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"">" & _
-                                                          "  <sheets> <sheet name=""{1}"" sheetId=""1"" r:id=""{0}"" /> </sheets> </workbook>", xID, pSheetName))
+                                                          "  <sheets> <sheet name=""{1}"" sheetId=""1"" r:id=""{0}"" /> </sheets> </workbook>", xID, System.Security.SecurityElement.Escape(pSheetName)))
                 ' Starts with an empty sheetData. SaveSheet fills it later.
                 AddPartXml(xSheet, "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?> <worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" >" & _
                                    "<sheetData/> </worksheet>")
@@ -651,7 +651,7 @@ Partial Public Class C_ExcelWriter
         ' This is the position of the format just appended. With 9 formats already present, it
         ' returns 9.
         FileStyleAlignment = UInt32Value.FromUInt32(CType(mStylesheet.CellFormats.ChildElements.Count - 1, UInteger))
-        mStylesheet.CellFormats.Count = FileStyleAlignment
+        mStylesheet.CellFormats.Count = UInt32Value.FromUInt32(CType(mStylesheet.CellFormats.ChildElements.Count, UInteger))
 
         'Salva le modifiche della classe Stilesheet
         mStylesheet.Save()
@@ -741,6 +741,10 @@ Partial Public Class C_ExcelWriter
         End If
         'recupera l'indice del bordo
         Dim index As Integer = mStylesheet.Borders.ChildElements.ToList.IndexOf(xBorder)
+        ' Cells take the index of a cell format that holds the border, not the border's own index.
+        Dim styleIndex As Integer = mStylesheet.CellFormats.ChildElements.Count
+        mStylesheet.CellFormats.Append(New CellFormat With {.BorderId = CUInt(index), .ApplyBorder = True})
+        mStylesheet.CellFormats.Count = CUInt(styleIndex + 1)
 
         'assegna lo style al bordo
         Dim cellRef As String = "A" & CStr(pRowIndex)
@@ -749,11 +753,11 @@ Partial Public Class C_ExcelWriter
         Dim xCell As New Cell With {.CellReference = cellRef, .StyleIndex = index}
 
         LCurrRow.Spans = ls
-        ' Only columns A to D of the row receive the style.
-        LCurrRow.Append(New Cell With {.CellReference = "A" & CStr(pRowIndex), .StyleIndex = index})
-        LCurrRow.Append(New Cell With {.CellReference = "B" & CStr(pRowIndex), .StyleIndex = index})
-        LCurrRow.Append(New Cell With {.CellReference = "C" & CStr(pRowIndex), .StyleIndex = index})
-        LCurrRow.Append(New Cell With {.CellReference = "D" & CStr(pRowIndex), .StyleIndex = index})
+        ' Only columns A to D of the row receive the style; cells the row already has there are reused.
+        InsertCellInWorksheet("A" & CStr(pRowIndex), worksheetPart).StyleIndex = CUInt(styleIndex)
+        InsertCellInWorksheet("B" & CStr(pRowIndex), worksheetPart).StyleIndex = CUInt(styleIndex)
+        InsertCellInWorksheet("C" & CStr(pRowIndex), worksheetPart).StyleIndex = CUInt(styleIndex)
+        InsertCellInWorksheet("D" & CStr(pRowIndex), worksheetPart).StyleIndex = CUInt(styleIndex)
 
 
     End Sub
@@ -799,12 +803,15 @@ Partial Public Class C_ExcelWriter
 
             ' Only a pFormat containing the digit 0 adds a number format. For example,
             ' "dd.mm.yyyy" or "@" leave the copied number format as it is.
-            Dim LInd As Integer = 0
+            ' Custom ids start at 164, after the built-in ones, and follow the highest id present.
+            Dim LInd As Integer = 164
 
             If mStylesheet.NumberingFormats Is Nothing Then
                 mStylesheet.NumberingFormats = New NumberingFormats
             Else
-                LInd = mStylesheet.NumberingFormats.ChildElements.Count
+                For Each nf As NumberingFormat In mStylesheet.NumberingFormats.Elements(Of NumberingFormat)()
+                    If nf.NumberFormatId.Value >= LInd Then LInd = CInt(nf.NumberFormatId.Value) + 1
+                Next
             End If
 
             Dim numbFormat As New NumberingFormat With {
@@ -812,7 +819,7 @@ Partial Public Class C_ExcelWriter
             .NumberFormatId = UInt32Value.FromUInt32(CType(LInd, UInteger))
         }
             mStylesheet.NumberingFormats.Append(numbFormat)
-            mStylesheet.NumberingFormats.Count = LInd + 1
+            mStylesheet.NumberingFormats.Count = CUInt(mStylesheet.NumberingFormats.ChildElements.Count)
 
             cellFormat.NumberFormatId = UInt32Value.FromUInt32(CType(LInd, UInteger))
             cellFormat.ApplyNumberFormat = True
@@ -864,7 +871,7 @@ Partial Public Class C_ExcelWriter
         mStylesheet.CellFormats.Append(cellFormat)
         ' The index of the format just appended.
         FileStyle = UInt32Value.FromUInt32(CType(mStylesheet.CellFormats.ChildElements.Count - 1, UInteger))
-        mStylesheet.CellFormats.Count = FileStyle
+        mStylesheet.CellFormats.Count = CUInt(mStylesheet.CellFormats.ChildElements.Count)
 
         'Salva le modifiche della classe Stilesheet
         mStylesheet.Save()
@@ -901,7 +908,7 @@ Partial Public Class C_ExcelWriter
         End If
 
         mStylesheet.Fonts.Append(LFont1)
-        mStylesheet.Fonts.Count = CType(mStylesheet.Fonts.ChildElements.Count - 1, UInteger)
+        mStylesheet.Fonts.Count = CType(mStylesheet.Fonts.ChildElements.Count, UInteger)
 
         ' The new font is the last child, so its index is the count minus one.
         Dim cellFormat As New CellFormat With {.FontId = mStylesheet.Fonts.ChildElements.Count - 1,
@@ -910,7 +917,7 @@ Partial Public Class C_ExcelWriter
 
         mStylesheet.CellFormats.Append(cellFormat)
         FileStyle = CType(mStylesheet.CellFormats.ChildElements.Count - 1, UInteger)
-        mStylesheet.CellFormats.Count = FileStyle
+        mStylesheet.CellFormats.Count = CUInt(mStylesheet.CellFormats.ChildElements.Count)
 
         'Salva le modifiche della classe Stilesheet
         mStylesheet.Save()
@@ -976,7 +983,7 @@ Partial Public Class C_ExcelWriter
             ' IsNumeric follows the current culture's number rules.
             If IsNumeric(pText) Then
                 cell.DataType = CellValues.Number
-                cell.CellValue = New CellValue(pText.Replace(",", "."))
+                cell.CellValue = New CellValue(CDbl(pText).ToString(System.Globalization.CultureInfo.InvariantCulture))
             Else
                 cell.DataType = CellValues.String
                 cell.CellValue = New CellValue(pText)
@@ -1080,9 +1087,8 @@ Partial Public Class C_ExcelWriter
             ' Cerca per verificare dov'è collocata l'eventuale cella con indice successivo alla nuova cella da inerire
             Dim refCell As Cell = Nothing
             For Each c As Cell In row.Elements(Of Cell)()
-                ' The new cell goes before the first cell whose reference compares greater,
-                ' ignoring case.
-                If String.Compare(c.CellReference.Value, pCellReference, True) > 0 Then
+                ' The new cell goes before the first cell with a greater column number.
+                If GetColumnIndex(LRegex.Match(c.CellReference.Value).Value) > GetColumnIndex(CellIndex) Then
                     refCell = c
                     Exit For
                 End If
@@ -1103,6 +1109,14 @@ Partial Public Class C_ExcelWriter
         ' Call this after SaveSheet or FileClose so the file is complete.
         System.Diagnostics.Process.Start(_filename)
     End Sub
+
+    Private Function GetColumnIndex(ByVal pColumnName As String) As Integer
+        Dim index As Integer = 0
+        For Each ch As Char In pColumnName.ToUpperInvariant()
+            index = index * 26 + AscW(ch) - 64
+        Next
+        Return index
+    End Function
 
     ''' <summary>
     ''' The index is 1-based: 1 is A, 26 is Z, 27 is AA, 28 is AB. Zero or a negative index gives
