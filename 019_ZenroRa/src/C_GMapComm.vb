@@ -36,7 +36,6 @@ Public Class C_GMapComm
         ' Extends the default list. Lookups stop at the first matching MapTag, so earlier entries
         ' win.
         Dim mapTypeList As List(Of MapType) = GetDefMapProviderList()
-        mapTypeList.Add(New MapType("Swiss Topo Map", SwissTopoMapProvider.Instance))
         mapTypeList.Add(New MapType("NavLog-Germany", NavLogMapProvider.Instance))
         mapTypeList.Add(New MapType("WebAtlasDE BB-BE", BrandenburgMapProvider.Instance))
 
