@@ -257,6 +257,20 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
+    Public Sub Pnrx_EmployeesOverviewWithoutPeriod_SavesTheLastMonth()
+        Exec("INSERT INTO ADR (KURZ, NAME) VALUES (N'HOLZER', N'Holzer')")
+        Exec("INSERT INTO ZEIT_ERFASSUNG (ID_ACL, ID_ADR_ARB, DATUM_BUCHUNG, MENGE) VALUES (1, 1, '" & Today.AddDays(-7).ToString("yyyy-MM-dd") & "', 8)")
+
+        ' No period argument, as the command line allows: the report covers a month ago up to now.
+        Dim r = Run(_connStr, "1", "1", "PNRX", "LOHN_ARB_ALL", "", "0")
+
+        Assert.Equal(0, r.Item1)
+        Dim lines = Saved(r.Item2)
+        Assert.StartsWith(Today.AddMonths(-1).ToString("dd.MM.yyyy"), lines(0))
+        Assert.Contains(lines, Function(l) l.Contains("Holzer"))
+    End Sub
+
+    <Fact>
     Public Sub WrongArgumentCount_ShowsItsMessageAndEndsWithOne()
         Dim r = Run(_connStr, "1")
 
