@@ -279,6 +279,17 @@ Public Class ObneZoReportsTests
     End Sub
 
     <Fact>
+    Public Sub UserWithoutRow_ShowsItsMessageAndEndsWithOne()
+        Exec("INSERT INTO USERS (KURZ, LANG, LANGUAGE) VALUES (N'HUBER', N'Hans Huber', N'DE')")
+        Exec("DELETE FROM USERS WHERE KURZ = N'HUBER'")
+
+        Dim r = Run(_connStr, "2", "1", "PNRX", "RECH", "", "1")
+
+        Assert.Equal(1, r.Item1)
+        Assert.Contains("Invalid property value ID_User", File.ReadAllText(_log))
+    End Sub
+
+    <Fact>
     Public Sub BadConnectionString_ShowsTheSqlErrorAndEndsWithOne()
         ' The message with the stack trace is long: the program's own message form shows it (closed here as a user would).
         Dim r = RunClosing("Fehlermeldung", "Data Source=.;Initial Catalog=NotThere;Integrated Security=True", "1", "1", "PNRX", "RECH", "", "1")
