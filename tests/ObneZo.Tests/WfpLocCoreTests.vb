@@ -109,6 +109,17 @@ Public Class WfpLocCoreTests
     End Sub
 
     <Fact>
+    Public Sub SwitchingTheLanguage_TakesTheTableOfItsGroupAndItsCulture()
+        C_Loc.SetLanguage("DE")
+        C_Loc.Language = "BG"
+        Assert.Equal("STRINGS_I", C_Loc.StringTable)
+
+        C_Loc.SetLanguage("CZ")
+        Assert.Equal("STRINGS_II", C_Loc.StringTable)
+        Assert.Equal("cs-CZ", Thread.CurrentThread.CurrentCulture.Name)
+    End Sub
+
+    <Fact>
     Public Sub MeldungTextAndLoadColString_ReadTheLanguage()
         C_Loc.SetLanguage("GB")
 
