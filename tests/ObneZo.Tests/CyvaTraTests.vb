@@ -43,6 +43,47 @@ Public Class CyvaTraTests
     End Sub
 
     <Fact>
+    Public Sub XlsxCellOfALaterColumnIsWrittenAfterTheRowsCells()
+        Dim xlsx = TempFile(".xlsx")
+        Try
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("Polter")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("B2", 0UI, "Fichte")
+            writer.FileCell("AA2", 0UI, "Summe")
+            writer.FileClose()
+
+            Using doc = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(xlsx, False)
+                Dim cells = doc.WorkbookPart.WorksheetParts.First().Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Cell)()
+                Assert.Equal({"B2", "AA2"}, cells.Select(Function(c) c.CellReference.Value).ToArray())
+            End Using
+        Finally
+            File.Delete(xlsx)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AbiesSheetWithShortRowsIsExported()
+        Dim xlsx = TempFile(".xlsx")
+        Dim result = TempFile(".txt")
+        Try
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("ABIES")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("A1", 0UI, "Fichte")
+            writer.FileCell("B1", 0UI, "Blochholz")
+            writer.FileClose()
+
+            CyvaTra.C_ExcelReader.GetSheetvalue(xlsx, result)
+
+            Assert.Equal({"Fichte" & vbTab & "Blochholz"}, File.ReadAllLines(result))
+        Finally
+            File.Delete(xlsx)
+            File.Delete(result)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DocxVariableParagraphIsReplaced()
         Dim docx = TempFile(".docx")
         Dim msg As String = ""
