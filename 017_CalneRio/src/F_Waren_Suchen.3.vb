@@ -44,7 +44,7 @@ Partial Public Class F_Waren_Suchen
                                     "T_QUASATOR.WO_KURZ, " & _
                                     "T_QUASATOR.WO_LANG " & _
                                     " FROM WARENKATALOG " & _
-                                    " LEFT JOIN ACL ON ACL.ID = WARENKATALOG.ID_ACL_ORG " & _
+                                    " LEFT JOIN ACL ON ACL.ID = WARENKATALOG.ID_ACL " & _
                                     " LEFT JOIN T_ME ON T_ME.ID = WARENKATALOG.ID_T_ME " & _
                                     " LEFT JOIN T_MWST ON T_MWST.ID = WARENKATALOG.ID_T_MWST " & _
                                     " LEFT JOIN T_QUASATOR ON T_QUASATOR.ID = WARENKATALOG.ID_T_QUASATOR " & _
