@@ -92,7 +92,7 @@ Partial Public Class F_A_GTO
             Dim fs_read As New IO.FileStream(ofdDatei.FileName, IO.FileMode.Open, IO.FileAccess.Read)
             Dim myFile As New IO.FileInfo(ofdDatei.FileName)
 
-            Dim by(fs_read.Length) As Byte
+            Dim by(fs_read.Length - 1) As Byte
             fs_read.ReadExactly(by, 0, fs_read.Length)
             fs_read.Close()
 
