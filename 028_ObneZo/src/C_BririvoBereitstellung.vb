@@ -1052,7 +1052,7 @@ Public Class C_BririvoBereitstellung
                 Dim aFile As New IO.FileStream(localPath & strPdFDateiname, IO.FileMode.Open, IO.FileAccess.Read)
                 Dim inf As New IO.FileInfo(localPath & strPdFDateiname)
 
-                Dim content(aFile.Length) As Byte
+                Dim content(aFile.Length - 1) As Byte
 
                 aFile.ReadExactly(content, 0, CInt(aFile.Length))
                 aFile.Close()
