@@ -423,9 +423,7 @@ Partial Public Class F_Belege
                 Id = sel_Tab.Rows(0)(0)
 
                 Dim fs As IO.FileStream = New IO.FileStream(myFull, IO.FileMode.Open, IO.FileAccess.Read)
-                ' A VB array bound is the last index, so b holds fs.Length + 1 bytes and the last
-                ' one stays zero; a 100-byte file is stored as 101 bytes.
-                Dim b(fs.Length) As Byte
+                Dim b(fs.Length - 1) As Byte
                 fs.ReadExactly(b, 0, fs.Length)
                 fs.Close()
                 C_Data.ExecuteSQL("UPDATE BELEGE_KOPF_ANHANGE SET DOKUMENT_FILE = @DOKUMENT_FILE" &
