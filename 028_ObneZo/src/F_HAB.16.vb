@@ -300,9 +300,7 @@ Partial Public Class F_HAB
                         End If
 
                         Dim strmFile As New System.IO.FileStream(strFileName, IO.FileMode.Open, IO.FileAccess.Read)
-                        ' VB array bounds are upper bounds, so a 10-byte file gets an 11-byte
-                        ' array; the extra last byte stays zero and is stored with the document.
-                        Dim arrbyFile(strmFile.Length) As Byte
+                        Dim arrbyFile(strmFile.Length - 1) As Byte
                         strmFile.Read(arrbyFile, 0, strmFile.Length)
                         strmFile.Close()
 
@@ -350,7 +348,7 @@ Partial Public Class F_HAB
                         End If
 
                         Dim strmFile As New System.IO.FileStream(strFileName, IO.FileMode.Open, IO.FileAccess.Read)
-                        Dim arrbyFile(strmFile.Length) As Byte
+                        Dim arrbyFile(strmFile.Length - 1) As Byte
                         strmFile.Read(arrbyFile, 0, strmFile.Length)
                         strmFile.Close()
 
@@ -395,7 +393,7 @@ Partial Public Class F_HAB
                         End If
 
                         Dim strmFile As New System.IO.FileStream(strFileName, IO.FileMode.Open, IO.FileAccess.Read)
-                        Dim arrbyFile(strmFile.Length) As Byte
+                        Dim arrbyFile(strmFile.Length - 1) As Byte
                         strmFile.Read(arrbyFile, 0, strmFile.Length)
                         strmFile.Close()
 
