@@ -186,7 +186,7 @@ Partial Public Class F_Vertrag
             ' attachment row existed. A report without attachments is shown but not saved.
             If bolDialog Then
                 Dim exportStream = New FileStream(strReport, FileMode.Open, FileAccess.Read)
-                Dim bytPdf(exportStream.Length) As Byte
+                Dim bytPdf(exportStream.Length - 1) As Byte
                 exportStream.ReadExactly(bytPdf, 0, exportStream.Length)
                 exportStream.Close()
                 ' DOKUMENT holds only the file name; the bytes go to DOKUMENT_FILE.
