@@ -319,7 +319,7 @@ Public Class ucBRIRIVO_ControlsBemDoc
         If Not LanreTo.C_File.CheckFileSize(f.FullName) Then Return Nothing
 
         Dim fs As System.IO.FileStream = New System.IO.FileStream(f.FullName, IO.FileMode.Open, IO.FileAccess.Read)
-        Dim myField(fs.Length) As Byte
+        Dim myField(fs.Length - 1) As Byte
         fs.ReadExactly(myField, 0, fs.Length)
         fs.Close()
 
