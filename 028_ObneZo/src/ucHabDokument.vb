@@ -474,7 +474,7 @@ Public Class ucHabDokument
         Dim fs_Dok As FileStream = New FileStream(Filename, FileMode.Open, FileAccess.Read)
 
         ' Image as Bytearray in memory übertragen
-        Dim mybyteArr_DocFile(fs_Dok.Length) As Byte
+        Dim mybyteArr_DocFile(fs_Dok.Length - 1) As Byte
         fs_Dok.ReadExactly(mybyteArr_DocFile, 0, fs_Dok.Length)
         fs_Dok.Close()
 
