@@ -28,7 +28,7 @@ Partial Public Class ucVertragKopf_edit
         Dim stream As New FileStream(strpfad, FileMode.Open, FileAccess.Read)
 
         'Datei in ein Byte-Array einlesen
-        Dim dokument(stream.Length) As Byte
+        Dim dokument(stream.Length - 1) As Byte
         stream.ReadExactly(dokument, 0, CInt(stream.Length))
         'FileStream schließen
         stream.Close()
