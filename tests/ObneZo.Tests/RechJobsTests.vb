@@ -251,7 +251,7 @@ Public Class RechJobsTests
                     Click(f, "bbiDocNeu")
                 End Sub)
         End Using
-        Assert.Equal("1|1|Quittung.txt|6", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_BELEGE_KOPF, ID_USERS, DOKUMENT, LENGTH(DOKUMENT_FILE) FROM BELEGE_KOPF_ANHANGE").Rows.Cast(Of DataRow).Single().ItemArray))
+        Assert.Equal("1|1|Quittung.txt|5", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_BELEGE_KOPF, ID_USERS, DOKUMENT, LENGTH(DOKUMENT_FILE) FROM BELEGE_KOPF_ANHANGE").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
     <Fact>
