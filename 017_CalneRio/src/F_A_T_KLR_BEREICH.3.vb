@@ -158,23 +158,24 @@ Partial Public Class F_A_T_KLR_BEREICH
             sID = gvBereich.GetDataRow(gvBereich.FocusedRowHandle).Item("ID").ToString
             Dim Spalten(,) As Object = {{"ID", ucnID},
                                         {"NUMMER", ucnNummer},
-                                        {"KURZ", uctKurz.Value},
+                                        {"KURZ", uctKurz},
                                         {"LANG", uctLang},
                                         {"LDNR", ucnLDNR},
                                         {"STANDART", uccStandart},
                                         {"UNZULASSIG", uccUnzulassig}}
             LanviVo.C_Layout.ExecuteFormatSQL("T_KLR_BEREICH", "ID", sID, Spalten)
+        End If
 
-            'Ulozime udaje v databaze
-            If uccStandart.ValueChecked Then
-                ' Clears STANDART on every other row of T_KLR_BEREICH, whatever its KLR table, so
-                ' at most one row keeps the default flag after an edit.
-                C_Data.ExecuteSQL("UPDATE T_KLR_BEREICH SET STANDART = 0 WHERE ID <> " & sID)
-            End If
+        'Ulozime udaje v databaze
+        If uccStandart.ValueChecked Then
+            ' Clears STANDART on every other row of the same KLR table, so at most one row of that
+            ' table keeps the default flag.
+            C_Data.ExecuteSQL("UPDATE T_KLR_BEREICH SET STANDART = 0 WHERE ID <> " & sID & " AND ID_T_KLR_TABELLE = " & CInt("0" & uchKLRTable.ValueID))
         End If
 
         'Obnovime DATA
         EnableButtons(True)
+        bbiNeu.Tag = ""
         ' Reloads the grid and refocuses the saved row by its ID.
         RefreshGrid(sID)
         Exit Sub
@@ -215,6 +216,7 @@ Partial Public Class F_A_T_KLR_BEREICH
 #Region ".. Abbrechen .."
     Private Sub bbiAbbrechen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiAbbrechen.ItemClick
         ' Refills the editors from the focused row, discarding the input.
+        bbiNeu.Tag = ""
         gvBereich_FocusedRowChanged(Nothing, Nothing)
         ucnID.ValueLock = True
         EnableButtons(True)
