@@ -21,7 +21,8 @@ Partial Public Class F_A_T_LANDKREISE
         Dim repository = New CommDataRepository()
         ' Registered in the static ServiceContainer.Default rather than in a container local to
         ' this form, so any code resolving that service type from the default container can reach
-        ' this repository. Each new instance of the form registers its own repository there.
+        ' this repository. It is unregistered again when this form is disposed.
         DevExpress.Mvvm.ServiceContainer.Default.RegisterService(repository, False)
+        AddHandler Me.Disposed, Sub(sender, e) DevExpress.Mvvm.ServiceContainer.Default.UnregisterService(repository)
     End Sub
 End Class
