@@ -167,7 +167,7 @@ Partial Public Class F_A_T_GEMARKUNG
         'virutal bzw. protected
         Protected _MarkerImage As Image = Nothing
         Protected _Text As String = ""
-        Protected Font As Font = New Font("Consolas", 11, FontStyle.Bold)
+        Protected Shared Font As Font = New Font("Consolas", 11, FontStyle.Bold)
         Protected _FColor As Brush = Brushes.Orange
         'public
         Public Property Image As Image
