@@ -69,7 +69,7 @@ Partial Public Class F_A_QUASATOR_PLANUNG
 
         Protected _MarkerImage As System.Drawing.Image = Nothing
         Protected _Text As String = ""
-        Protected Font As New System.Drawing.Font("Consolas", 11, FontStyle.Bold)
+        Protected Shared Font As New System.Drawing.Font("Consolas", 11, FontStyle.Bold)
         Protected _FColor As Brush = Brushes.Orange
         Public Bearing As Single?
 
