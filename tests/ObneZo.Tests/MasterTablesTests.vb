@@ -187,6 +187,43 @@ Public Class MasterTablesTests
     End Sub
 
     <Fact>
+    Public Sub VatRate_NewAfterARateWithACountry_IsSavedWithoutTheCountry()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_NATIONEN (KURZ_INTER, KURZ_NATIO, LANG) VALUES (N'AT', N'A', N'Österreich')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, LANG, PROZENT, ID_T_NATIONEN, STEUERCODE) VALUES (N'AT20', N'Österreich 20 %', 20, (SELECT ID FROM T_NATIONEN WHERE KURZ_INTER = N'AT'), N'S20')")
+        Dim shown = InTable(Of CalneRio.F_A_T_MWST)("TABELLE", 35, ' the VAT rates, the Austrian one focused
+                            Sub(d)
+                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                m("uctKurz").Value = "DE19"
+                                m("uctLang").Value = "Deutschland 19 %"
+                                m("ucnProzent").Value = "19"
+                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                            End Sub)
+        Assert.Equal("", shown)
+        Dim saved = DorlaVex.C_Data.Table("SELECT ID_T_NATIONEN, STEUERCODE FROM T_MWST WHERE KURZ = N'DE19'").Rows
+        Assert.Equal(1, saved.Count)
+        Assert.True(IsDBNull(saved(0)("ID_T_NATIONEN")) AndAlso IsDBNull(saved(0)("STEUERCODE")), "country " & saved(0)("ID_T_NATIONEN").ToString & ", tax code " & saved(0)("STEUERCODE").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub CostGroup_SavedAsDefault_ClearsTheDefaultOfItsOwnTableOnly()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KLR_GRUPPE (ID, NUMMER, LANG, ID_T_KLR_TABELLE, STANDART) VALUES (1, '1', N'Forstbetrieb', 1, 1), (2, '1', N'Material', 2, 1)")
+        Dim shown = InTable(Of CalneRio.F_A_T_KLR_GRUPPE)("TABELLE_KLR", 5, ' the cost accounting groups, by table
+                            Sub(d)
+                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                m("uchKLRTable").ValueFillByID("1") ' the groups of the operation numbers, picked as the lookup reports it
+                                GetType(CalneRio.F_A_T_KLR_GRUPPE).GetMethod("uchKLRTable_ValueChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, Nothing)
+                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                m("ucnNummer").Value = "2"
+                                m("uctLang").Value = "Holzernte"
+                                m("uccStandart").ValueChecked = True
+                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                            End Sub)
+        Assert.Equal("", shown)
+        Assert.Equal({"1 0", "2 1", "3 1"}, DorlaVex.C_Data.Table("SELECT ID, STANDART FROM T_KLR_GRUPPE ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & If(CBool(r(1)), 1, 0)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub CustomNodeEdit_SetInTheUsersForm_OpensTheGroupMenu()
         ' As the login sets them on an installation with a master password (the users form keeps passwords so).
         LanviVo.C_SharedData.DPAPIEnabled = True
