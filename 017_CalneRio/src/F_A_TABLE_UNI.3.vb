@@ -336,6 +336,7 @@ Partial Public Class F_A_TABLE_UNI
                         Catch ex As Exception
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.omtFehler)
                             Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
