@@ -200,6 +200,7 @@ Partial Public Class F_A_T_FBW_SCHICHT
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}")
                             C_DATA.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
