@@ -277,6 +277,7 @@ Partial Public Class F_A_T_OBRINO_AA_DIENSTLEISTUNGSART
                             Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}",
                                     ucMssgBoxTyp.Fehler)
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
