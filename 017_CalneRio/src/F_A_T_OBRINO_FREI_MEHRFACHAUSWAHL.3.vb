@@ -248,6 +248,7 @@ Partial Public Class F_A_T_OBRINO_FREI_MEHRFACHAUSWAHL
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Information, "", "")
                             DorlaVex.C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
