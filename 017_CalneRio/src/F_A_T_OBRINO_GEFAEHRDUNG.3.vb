@@ -215,6 +215,7 @@ Partial Public Class F_A_T_OBRINO_GEFAEHRDUNG
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}")
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next item
                 End If
