@@ -255,6 +255,7 @@ Partial Public Class F_A_T_OBRINO_MASSNAHMEN
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}")
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
