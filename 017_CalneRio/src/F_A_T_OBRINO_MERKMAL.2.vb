@@ -215,6 +215,7 @@ Partial Public Class F_A_T_OBRINO_MERKMAL
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf &
                                 Err.Message & "}", ucMssgBoxTyp.Exclamation, "", "")
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
