@@ -348,6 +348,7 @@ Partial Public Class F_A_T_OBRINO_RETTUNGSPUNKTE
                         C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}",
                                         ucMssgBoxTyp.Fehler, "", "")
                         C_Data.Rollback()
+                        Delete = False
                     End Try
                 Next
             End If
