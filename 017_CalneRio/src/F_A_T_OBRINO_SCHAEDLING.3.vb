@@ -299,6 +299,7 @@ Partial Public Class F_A_T_OBRINO_SCHAEDLING
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Critical, "", "")
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next intPozice
                 End If
