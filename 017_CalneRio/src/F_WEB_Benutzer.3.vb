@@ -173,6 +173,7 @@ Partial Public Class F_WEB_Benutzer
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.INFORMATION)
                             C_Data.Rollback()
+                            Delete = False
                         End Try
                     Next
                 End If
