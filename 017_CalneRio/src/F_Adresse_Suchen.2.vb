@@ -96,9 +96,14 @@ Partial Public Class F_Adresse_Suchen
         frmParameters = New FormParameterAdresseSuchen()
         AuswahlOhneButton = False
         ' Both repositories are registered on the default container before Run calls
-        ' InitializeBindings.
-        ServiceContainer.Default.RegisterService(New AdrRepository, False)
-        ServiceContainer.Default.RegisterService(New CommDataRepository, False)
+        ' InitializeBindings, and unregistered again when this form is disposed.
+        Dim adrRepository As New AdrRepository, commRepository As New CommDataRepository
+        ServiceContainer.Default.RegisterService(adrRepository, False)
+        ServiceContainer.Default.RegisterService(commRepository, False)
+        AddHandler Me.Disposed, Sub(sender, e)
+                                    ServiceContainer.Default.UnregisterService(adrRepository)
+                                    ServiceContainer.Default.UnregisterService(commRepository)
+                                End Sub
     End Sub
 
     Public Overloads Function Run(ByRef pIdAdrByRef As String, pTypSQL As String, pIdACL As Integer) As Boolean
