@@ -18,7 +18,9 @@ Partial Public Class F_WarenKatalog_Suchen
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         frmParameters = New FormParameterWarenSuchen
-        ServiceContainer.Default.RegisterService(New CommDataRepository, False)
+        Dim repository As New CommDataRepository
+        ServiceContainer.Default.RegisterService(repository, False)
+        AddHandler Me.Disposed, Sub(sender, e) ServiceContainer.Default.UnregisterService(repository)
     End Sub
 
     ''' <summary>
