@@ -15,8 +15,13 @@ Public Class F_AufgabeEdit
     Public Sub New()
         Me.InitializeComponent()
 
-        ServiceContainer.Default.RegisterService(New AufgabeRepository())
-        ServiceContainer.Default.RegisterService(New CommDataRepository)
+        Dim aufgabeRepository As New AufgabeRepository(), commRepository As New CommDataRepository
+        ServiceContainer.Default.RegisterService(aufgabeRepository)
+        ServiceContainer.Default.RegisterService(commRepository)
+        AddHandler Me.Disposed, Sub(sender, e)
+                                    ServiceContainer.Default.UnregisterService(aufgabeRepository)
+                                    ServiceContainer.Default.UnregisterService(commRepository)
+                                End Sub
 
         If Not Me.mvvmContext.IsDesignMode Then
             Me.InitializeBindings()
