@@ -135,10 +135,13 @@ Partial Public Class F_Adr_Suchen
         ' An empty search term stops here, before any SQL runs.
         If FullTextParameter = "" Then Exit Sub
 
+        Dim blnTmpADR As Boolean = False
+        Try
         If ColorSQL <> "" Then
             ' The table lives only while the full-text query runs. ID_ADR is its primary key, so
             ' if ColorSQL returns an ID twice, the INSERT fails.
             Call C_Data.ExecuteSQL("CREATE TABLE #tmpADR (ID_ADR int PRIMARY KEY)")
+            blnTmpADR = True
             Call C_Data.ExecuteSQL("INSERT INTO  #tmpADR (ID_ADR)  " + ColorSQL)
         End If
 
@@ -146,11 +149,13 @@ Partial Public Class F_Adr_Suchen
 
         dtFullText = C_Data.Table(strFullText)
 
-        ' This drop is paired with the CREATE above and uses the same ColorSQL test, so the table
-        ' is only dropped when it was created.
-        If ColorSQL <> "" Then
+        Finally
+        ' This drop is paired with the CREATE above, so the table is only dropped when it was
+        ' created, also when the insert or the query fails.
+        If blnTmpADR Then
             Call C_Data.ExecuteSQL("DROP TABLE #tmpADR ")
         End If
+        End Try
 
         ' Makes RowStyle run again, so the new dtFullText result shows up as highlighting.
         Call gvAdresse.RefreshData()
