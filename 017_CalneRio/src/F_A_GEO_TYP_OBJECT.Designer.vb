@@ -450,7 +450,7 @@ Partial Class F_A_GEO_TYP_OBJECT
         '
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 11
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
         'bbiExportToPDF
