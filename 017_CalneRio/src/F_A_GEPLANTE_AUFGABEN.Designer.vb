@@ -479,7 +479,7 @@ Partial Class F_A_GEPLANTE_AUFGABEN
     '
     Me.bbiExportToXLSX.Caption = "Export To XLSX"
     Me.bbiExportToXLSX.Id = 11
-    Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+    Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
     Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
     '
     'bbiExportToHTML
