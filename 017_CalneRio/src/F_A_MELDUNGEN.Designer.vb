@@ -404,7 +404,7 @@ Partial Class F_A_MELDUNGEN
         ' 
         bbiExportToXLSX.Caption = "Export toXLSX"
         bbiExportToXLSX.Id = 8
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToHTML
