@@ -145,7 +145,7 @@ Partial Class F_A_TSM_KLR_SOLLSTUNDEN
         '
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 11
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
         'bbiExportToPDF
