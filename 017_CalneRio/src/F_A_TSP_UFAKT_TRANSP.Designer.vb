@@ -430,7 +430,7 @@ Partial Class F_A_TSP_UFAKT_TRANSP
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 11
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToPDF
