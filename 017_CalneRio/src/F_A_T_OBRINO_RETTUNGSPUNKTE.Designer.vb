@@ -174,7 +174,7 @@ Partial Class F_A_T_OBRINO_RETTUNGSPUNKTE
         '
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 11
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
         'bbiExportToPDF
