@@ -179,7 +179,7 @@ Partial Public Class F_A_T_TableUni
         '
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 11
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
         'bbiExportToPDF
