@@ -169,7 +169,7 @@ Partial Class F_A_T_WAEHRUNG
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 10
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToPDF
