@@ -353,7 +353,7 @@ Partial Class F_A_T_ZAHLART
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 11
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToPDF
