@@ -194,7 +194,7 @@ Partial Class F_A_T_ZERT_ART
         '
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 12
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
         'bbiExportToPDF
