@@ -109,7 +109,7 @@ Partial Class F_History
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX "
         bbiExportToXLSX.Id = 11
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToHTML
