@@ -421,7 +421,7 @@ Partial Class F_WEB_Benutzer
         ' bbiExportToXLSX
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 10
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' bbiExportToHTML
         bbiExportToHTML.Caption = "Export to HTML"
