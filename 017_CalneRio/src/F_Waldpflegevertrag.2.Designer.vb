@@ -170,7 +170,7 @@ Partial Class F_Waldpflegevertrag
       '
       Me.bbiExportToXLSX.Caption = "Export to XLSX"
       Me.bbiExportToXLSX.Id = 11
-      Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+      Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
       Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
       '
       'bbiExportToRTF
