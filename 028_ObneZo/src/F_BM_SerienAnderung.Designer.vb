@@ -150,7 +150,7 @@ Partial Class F_BM_SerienAnderung
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 10
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToHTML
