@@ -442,7 +442,7 @@ Partial Class F_BRIRIVO_LSCH
         'bbiExportToXLSX
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 19
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         'bbiExportToXLS
         Me.bbiExportToXLS.Caption = "Export to XLS"
