@@ -513,7 +513,7 @@ Partial Class F_BRIRIVO_TA
 		'
 		Me.bbiExportToXLSX.Caption = "Export to XLSX"
 		Me.bbiExportToXLSX.Id = 19
-		Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+		Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
 		Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
 		'
 		'bbiKoordinaten
