@@ -259,7 +259,7 @@ Partial Class F_HAB
 		'
 		bbiExportToXLSX.Caption = "Export to XLSX"
 		bbiExportToXLSX.Id = 10
-		bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+		bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
 		bbiExportToXLSX.Name = "bbiExportToXLSX"
 		'
 		'bbiExportToHTML
