@@ -396,7 +396,7 @@ Partial Class F_Lager_Buchung
         ' 
         bbiExportToXLSX.Caption = "Export to XLSX"
         bbiExportToXLSX.Id = 10
-        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         bbiExportToXLSX.Name = "bbiExportToXLSX"
         ' 
         ' bbiExportToHTML
