@@ -335,7 +335,7 @@ Partial Public Class F_Main_Ribb
         Me.bbiExportToXLSX.CategoryGuid = New System.Guid("d0672d0c-6bf9-46a2-b42a-cb5b67e5a2f6")
         Me.bbiExportToXLSX.Description = "Microsoft Excel Document (Office 2007,2010)"
         Me.bbiExportToXLSX.Id = 42
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         Me.bbiExportToXLSX.Tag = "AllowQuickAccess"
         '
