@@ -459,7 +459,7 @@ Partial Class F_RechJournal
         'bbiExportToXLSX
         Me.bbiExportToXLSX.Caption = "Export to XLSX"
         Me.bbiExportToXLSX.Id = 10
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         'bbiExportToHTML
         Me.bbiExportToHTML.Caption = "Export to HTML"
