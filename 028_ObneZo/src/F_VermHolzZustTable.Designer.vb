@@ -442,7 +442,7 @@ Partial Class F_VermHolzZustTable
         Me.bbiExportToXLSX.CategoryGuid = New System.Guid("d0672d0c-6bf9-46a2-b42a-cb5b67e5a2f6")
         Me.bbiExportToXLSX.Description = "Microsoft Excel Document (Office 2007,2010)"
         Me.bbiExportToXLSX.Id = 42
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         Me.bbiExportToXLSX.Tag = "AllowQuickAccess"
         '
