@@ -349,7 +349,7 @@ Partial Class F_XRechValidInfo
         '
         Me.bbiExportToXLSX.Caption = "Export$"
         Me.bbiExportToXLSX.Id = 6
-        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+        Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
         Me.bbiExportToXLSX.ImageOptions.LargeImageKey = "ExportToXLS"
         Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
         '
