@@ -485,7 +485,7 @@ Partial Class ucHabTabLosdaten
     '
     Me.bbiExportToXLSX.Caption = "Export to XLSX"
     Me.bbiExportToXLSX.Id = 10
-    Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLS"
+    Me.bbiExportToXLSX.ImageOptions.ImageKey = "ExportToXLSX"
     Me.bbiExportToXLSX.Name = "bbiExportToXLSX"
     '
     'bbiExportToHTML
