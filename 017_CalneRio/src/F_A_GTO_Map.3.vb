@@ -337,6 +337,12 @@ Partial Public Class F_A_GTO_Map
 
         If oldID_Model = -1 Then ID_Model = 0
 
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
 
         ' Entry 0 with an empty tag is the default layout and is always link 0, the fallback
