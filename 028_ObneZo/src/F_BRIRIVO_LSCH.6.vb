@@ -78,6 +78,12 @@ Partial Public Class F_BRIRIVO_LSCH
         End If
     End Sub
     Private Sub LoadCursorModelle()
+        For k As Integer = bsiCursorSteuerung.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiCursorSteuerung.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiCursorSteuerung.ItemLinks.Clear()
         Dim strMODEL_DefID As String = ""
         Dim dt As DataTable = Table("SELECT MODELS.ID FROM  MODELS  WHERE  MODELS.RELATION = 'CURSOR_BRIRIVO_LIEFERSCHEIN' AND MODELS.STANDART = 1")
