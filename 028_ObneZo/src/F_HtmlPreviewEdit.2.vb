@@ -122,6 +122,12 @@ Partial Public Class F_HtmlPreviewEdit
         End If
 
         ' The items are recreated on every call, so links are cleared first to avoid duplicates.
+        For k As Integer = bsiModell.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModell.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf OnKonfigModel_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModell.ItemLinks.Clear()
 
         ' Tag holds the config type (0 default, 1 shared, 2 personal) and Name holds the config
