@@ -130,6 +130,12 @@ Partial Public Class F_IZ_Ribb
         Return strID
     End Function
     Private Sub InitKombiModelle(ByVal strRelation As String)
+        For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
+            oldItem.Dispose()
+        Next
+
         bsiKombiModell.ItemLinks.Clear()
         Dim bbiItem As BarButtonItem = New BarButtonItem(rcMain.Manager, ColString("214"))
         AddHandler bbiItem.ItemClick, AddressOf KombiModel_Changed
