@@ -152,6 +152,12 @@ Partial Public Class F_IZ_Ribb
     End Sub
 
     Private Sub InitModelle_Spalten(ByVal strRelation As String)
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
 
         'alles auswählen
@@ -178,6 +184,12 @@ Partial Public Class F_IZ_Ribb
     End Sub
 
     Private Sub InitModelle_Selektion(ByVal strRelation As String, ByVal SelektionWhere As String)
+        For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Selektion.ItemLinks.Clear()
 
         'alle auswählen
