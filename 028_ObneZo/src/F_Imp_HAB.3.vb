@@ -26,6 +26,12 @@ Partial Public Class F_Imp_HAB
             pIdModel = 0
         End If
 
+        For k As Integer = pBsiModelSpaltenByRef.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pBsiModelSpaltenByRef.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_ChangedHabdaten
+            oldItem.Dispose()
+        Next
+
         pBsiModelSpaltenByRef.ItemLinks.Clear()
 
         myBarButtonitem = New BarButtonItem(rcHAB.Manager, ColString("214"))
