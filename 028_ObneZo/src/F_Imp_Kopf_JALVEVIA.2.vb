@@ -125,6 +125,12 @@ Partial Public Class F_Imp_Kopf_JALVEVIA
     End Sub
     Private Sub InitModelle(ByVal pIdModels As Integer)
         ' ===== Löschen der verfügbaren Items in dem BarSubMenü
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         DirectCast(bsiModelle, BarCustomContainerItem).ItemLinks.Clear()
 
         '   ----- Modelle befüllen... lesen
