@@ -118,6 +118,12 @@ Partial Public Class F_Imp_Kopf_NG_mobile
 
     Private Sub InitModelle(ByVal pIdModels As Integer)
 
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         Dim STR As Collection = WfpLocCore.C_Loc.LoadColString(0, "214", "")
