@@ -116,6 +116,12 @@ Partial Public Class F_Imp_Kopf_WFP
     Private Sub InitModelle(pIdModels As Integer)
         Dim ColString As Collection
         ' Refresh
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
         ' add 
         ColString = LoadColString(0, "214")
