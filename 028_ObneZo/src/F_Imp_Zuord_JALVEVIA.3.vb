@@ -287,6 +287,12 @@ Partial Public Class F_Imp_Zuord_JALVEVIA
 
         'Vorsorglich die gesamte MODELLE - Leiste löschen
         '-----------------------------------------------
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         'Menüpunkt IMPEX_HSMODELS
