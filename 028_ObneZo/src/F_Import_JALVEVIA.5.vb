@@ -19,6 +19,12 @@ Partial Public Class F_Import_JALVEVIA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private Sub InitKopfModelle(ByVal pIdModels As Integer)
+        For k As Integer = bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKopfModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
+            oldItem.Dispose()
+        Next
+
         bsiKopfModelle.ItemLinks.Clear()
         Dim buttonModelle = New DevExpress.XtraBars.BarButtonItem(rcMain.Manager, CStr(ColString("214")))
         ' This first entry stands for no header model. Its Name 0 makes C_Imp get model 0.
