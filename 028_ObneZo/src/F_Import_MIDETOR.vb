@@ -8,6 +8,12 @@ Partial Public Class F_Import_WFP
 
 
         ' Clearing first keeps repeated calls from stacking duplicate menu entries.
+        For k As Integer = Me.bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiKopfModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
+            oldItem.Dispose()
+        Next
+
         Me.bsiKopfModelle.ItemLinks.Clear()
         ' This blank entry (Tag "", Name "0") comes first, and lnk keeps pointing at it when no
         ' row matches pIdModels.
