@@ -284,6 +284,12 @@ vonhier:
     ''' otherwise that entry stays selected.
     ''' </summary>
     Private Sub InitModelle(pIdModels As Integer)
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
 
@@ -340,6 +346,12 @@ vonhier:
     ''' Same scheme as InitModelle, here for the header mapping models.
     ''' </summary>
     Private Sub InitKopfModelle(pIdModels As Integer)
+        For k As Integer = bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKopfModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
+            oldItem.Dispose()
+        Next
+
         bsiKopfModelle.ItemLinks.Clear()
 
 
