@@ -132,6 +132,12 @@ Partial Public Class F_Import_Vertrag
             If dt.Rows.Count > 0 Then pIdModels = CInt(dt.Rows(0).Item(0))
             dt = Nothing
         End If
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         Dim bbiModel As BarButtonItem
