@@ -293,6 +293,12 @@ Partial Public Class F_Main_Ribb
     End Function
 
     Private Sub InitModelle_Spalten(ByVal strRelation As String)
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
         ' All HAB combination views share the column models saved for VIEW_HAB.
         If strRelation.Contains("VIEW_HAB_KOMBI_") Then strRelation = "VIEW_HAB"
