@@ -37,6 +37,12 @@ Partial Public Class F_Main_Ribb
         End If
 
         ' Cleared first so repeated calls do not add duplicate entries.
+        For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
+            oldItem.Dispose()
+        Next
+
         bsiKombiModell.ItemLinks.Clear()
         'erste Zeile steht für Reset der Modelsteuerung
         bbiItem = New BarButtonItem(rcMain.Manager, ColString("214"))
