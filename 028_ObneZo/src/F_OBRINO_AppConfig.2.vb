@@ -57,6 +57,12 @@ Partial Public Class F_OBRINO_AppConfig
         ' The entry with Name 0 comes first and is the default when no row matches ID_Config.
         bsiConfig.Name = 0
 
+        For k As Integer = bsiConfig.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiConfig.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Configuration_Changed
+            oldItem.Dispose()
+        Next
+
         bsiConfig.ItemLinks.Clear()
         Dim bb As New BarButtonItem(rcData.Manager, colText("214"))
         AddHandler bb.ItemClick, AddressOf Configuration_Changed
