@@ -284,6 +284,12 @@ Partial Public Class F_Rech_Waren
         ' chosen below.
         If pOldID_Model = -1 Then pIdModel = 0
 
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
         Dim bbti As BarButtonItem
         ' Entry 0 stands for "no saved model": name "0", empty layout tag. It is the fallback when
