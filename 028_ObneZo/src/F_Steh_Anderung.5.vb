@@ -28,6 +28,12 @@ Partial Public Class F_Steh_Anderung
             dt_default = Nothing
         End If
 
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         ' The first entry has an empty tag and name 0. Choosing it applies no model, so the unlock
