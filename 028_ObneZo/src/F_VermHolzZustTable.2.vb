@@ -173,6 +173,12 @@ Partial Public Class F_VermHolzZustTable
 
         Private Sub InitKombiModelle(ByVal strRelation As String)
 
+            For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
+                Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
+                RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
+                oldItem.Dispose()
+            Next
+
             bsiKombiModell.ItemLinks.Clear()
             'Keine Modelle
             Dim bbiModel As New BarButtonItem(rcMain.Manager, ColString("214"))
@@ -360,6 +366,12 @@ Partial Public Class F_VermHolzZustTable
 #Region "Modell Spalten"
         Private Sub InitModelle_Spalten(ByVal strRelation As String)
 
+            For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+                Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+                RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+                oldItem.Dispose()
+            Next
+
             bsiModel_Spalten.ItemLinks.Clear()
 
             Dim bbiModel As New BarButtonItem(rcMain.Manager, ColString("214"))
@@ -394,6 +406,12 @@ Partial Public Class F_VermHolzZustTable
 #Region "Modell Mengensteuerung"
         Private Sub InitModelle_Selektion(ByVal strRelation As String, ByVal SelektionWhere As String)
             'Selection 
+            For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
+                Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
+                RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
+                oldItem.Dispose()
+            Next
+
             bsiModel_Selektion.ItemLinks.Clear()
 
             Dim bbiModel As New BarButtonItem(rcMain.Manager, ColString("215"))
