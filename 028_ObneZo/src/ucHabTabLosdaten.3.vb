@@ -387,6 +387,12 @@ Err_:
         End If
 
         'ohne Model
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ModelColumn_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
         Dim itmLink As BarButtonItem
         ' The first entry stands for "no model": Name 0, empty Tag.
