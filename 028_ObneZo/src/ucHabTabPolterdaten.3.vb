@@ -545,6 +545,12 @@ Partial Public Class ucHabTabPolterdaten
 
         ' The list is rebuilt each time: the Standard entry with Name "0" first, then the user's
         ' saved models. Each item's Tag holds the layout and its Name holds the ID.
+        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ModelColumn_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModel_Spalten.ItemLinks.Clear()
 
         'Stand Spalten Modell eintragen wenn es kein anderen gibt (Tabelle MODELS has eine Eitnrag Standard für die Relation zu diesem Grid)
