@@ -253,6 +253,12 @@ Partial Public Class ucVertragAbschlag_edit
     End Sub
 
     Private Sub InitModelle()
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
         Dim strCap As Collection = C_Loc.LoadColString(0, "214", "")
         Dim buttonls As New DevExpress.XtraBars.BarButtonItem(rcAbschlag.Manager, strCap("214"))
