@@ -203,6 +203,12 @@ Partial Public Class ucZusTextRTF_edit
     Private Sub InitSchablone()
 
         Dim bolFound As Boolean = False
+        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Schablone_Changed
+            oldItem.Dispose()
+        Next
+
         bsiModelle.ItemLinks.Clear()
 
         ' Entry 0 is the "no template" choice with Name 0. Picking it saves the editor content as
