@@ -192,6 +192,12 @@ Public Class ucZusText_edit
     Dim bolSetSelectedItem As Boolean = False
     Dim item As BarButtonItem
 
+    For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
+      Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
+      RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
+      oldItem.Dispose()
+    Next
+
     bsiModelle.ItemLinks.Clear()
 
     item = New BarButtonItem(rcZusTextEdit.Manager, ColString("214"))
