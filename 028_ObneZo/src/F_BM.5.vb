@@ -277,6 +277,12 @@ Partial Public Class F_BM
     ''' cleared first, so repeated calls do not stack entries.
     ''' </summary>
     Private Sub InitSpediteurReportList()
+        For k As Integer = bsiRepSpediteurTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepSpediteurTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Me.SpediteurRepTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepSpediteurTemplate.ItemLinks.Clear()
 
         ' Reports holen für CmbBox
@@ -351,6 +357,12 @@ Partial Public Class F_BM
         bsiRepSpediteurTemplate.Visibility =
                     If(bsiRepSpediteurTemplate.ItemLinks.Count > 1, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
 
+
+        For k As Integer = pmReportSpediteur.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportSpediteur.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Me.bbiRepSpediteurPreview_ItemClick
+            oldItem.Dispose()
+        Next
 
         pmReportSpediteur.ItemLinks.Clear()
         ' The handler is removed before it may be re-added below. This keeps repeated
