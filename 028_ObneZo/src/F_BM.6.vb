@@ -15,6 +15,12 @@ Partial Public Class F_BM
     ''' </summary>
     Private Sub InitKundeReportsList()
 
+        For k As Integer = bsiRepKundeTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepKundeTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf KundeRepTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepKundeTemplate.ItemLinks.Clear()
 
         ' DefaultPrint Item 
@@ -82,6 +88,12 @@ Partial Public Class F_BM
                                               DevExpress.XtraBars.BarItemVisibility.Never)
 
         ' Popup PreView / Template-Auswahl
+        For k As Integer = pmReportKunde.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportKunde.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepKundePreview_ItemClick
+            oldItem.Dispose()
+        Next
+
         pmReportKunde.ItemLinks.Clear()
         RemoveHandler bbiReportKundePreview.ItemClick, AddressOf bbiRepKundePreview_ItemClick
         ' Resets the tag so a path from an earlier rebuild cannot survive when there are no
