@@ -13,6 +13,12 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
         Dim bLaoded As Boolean
 
         'MENÜLISTE LEEREN
+        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepTemplate.ItemLinks.Clear()
 
         'Prüfen, ob bereits zu dieser AnlieferBestaetigung eine Vorlage definiert ist (oder versuchen, eine zu greifen)
@@ -85,6 +91,12 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
         '-- REPORTSLISTE / POPUP-MENÜ LEEREN
+        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
+            oldItem.Dispose()
+        Next
+
         pmReport.ItemLinks.Clear()
         ' Drop the handler first, since it is re-added below in the single-template case;
         ' otherwise each call would attach it again and one click would open several previews.
