@@ -57,6 +57,12 @@ Partial Public Class F_BRIRIVO_LSCH
     End Sub
 
     Private Sub InitReportsList()
+        For k As Integer = Me.bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Me.RepTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         Me.bsiRepTemplate.ItemLinks.Clear()
         Dim lngChangeTo As String = ""
         lngChangeTo = C_BririvoLieferschein.ReportTemplateLieferschein(ID_Lieferschein)
@@ -118,6 +124,12 @@ Partial Public Class F_BRIRIVO_LSCH
         ' The selector is hidden unless there is an actual choice between two or more templates.
         Me.bsiRepTemplate.Visibility = If(Me.bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
+
+        For k As Integer = Me.pmReport.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = Me.pmReport.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf Me.bbiRepPreview_ItemClick
+            oldItem.Dispose()
+        Next
 
         Me.pmReport.ItemLinks.Clear()
 
