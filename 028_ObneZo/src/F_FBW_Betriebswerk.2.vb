@@ -209,7 +209,19 @@ Partial Public Class F_FBW_Betriebswerk
         Dim pCatMethode = "FBW"
         Dim strRepTemp As String = ""
 
+        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepTemplate.ItemLinks.Clear()
+        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
+            oldItem.Dispose()
+        Next
+
         pmReportPreview.ItemLinks.Clear()
 
         If Directory.Exists(C_SharedData.PathPrintTempLates) Then
