@@ -225,6 +225,12 @@ Partial Public Class F_IZ_Ribb
 
     Private Sub InitZwischenSumme()
         bsiZwischenSumme.Caption = ColString.Item("1460") 'Zwischensumme
+        For k As Integer = bsiZwischenSumme.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiZwischenSumme.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ZwischenSumme_Changed
+            oldItem.Dispose()
+        Next
+
         bsiZwischenSumme.ItemLinks.Clear()
 
         ' The Tag is a 1-based column count. "0" & makes an empty Tag read as 0, so no item is
