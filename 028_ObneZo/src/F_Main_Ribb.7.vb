@@ -71,6 +71,12 @@ Partial Public Class F_Main_Ribb
     Private Sub ModifyReportsList()
         ' The menu is cleared before the empty-key exit so no reports from the previous node
         ' remain.
+        For k As Integer = pmDxReport.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmDxReport.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiReport_ItemClick
+            oldItem.Dispose()
+        Next
+
         pmDxReport.ItemLinks.Clear()
         If tlSelNodeKey() = "" Then Exit Sub
 
