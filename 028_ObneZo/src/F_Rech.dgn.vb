@@ -124,6 +124,12 @@ Partial Public Class F_Rech
     Private Sub InitReportsLieferscheinList()
 
         Dim GridSet = True
+        For k As Integer = bsiRepLieferTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepLieferTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf LieferscheinRepTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepLieferTemplate.ItemLinks.Clear()
 
         Dim RepPath = C_Rech.getReportVorlageLieferschein(IdRechKopf)
@@ -188,6 +194,12 @@ Partial Public Class F_Rech
 
         ' The submenu is shown only when there is a real choice.
         bsiRepLieferTemplate.Visibility = If(bsiRepLieferTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
+        For k As Integer = pmReportLiefer.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportLiefer.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepLieferPreview_ItemClick
+            oldItem.Dispose()
+        Next
+
         pmReportLiefer.ItemLinks.Clear()
 
         ' The handler is removed first because this method can run again. Without that, the re-add
@@ -230,6 +242,12 @@ Partial Public Class F_Rech
     End Sub
 
     Private Sub InitReportsList()
+
+        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
+            oldItem.Dispose()
+        Next
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -305,6 +323,12 @@ Partial Public Class F_Rech
         End If
 
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
+
+        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
+            oldItem.Dispose()
+        Next
 
         pmReportPreview.ItemLinks.Clear()
 
