@@ -14,6 +14,12 @@ Partial Public Class F_VermHolzZustTable
 
     Private Sub InitZwischenSumme()
         bsiZwischenSumme.Caption = CStr(ColString("1460"))
+        For k As Integer = bsiZwischenSumme.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiZwischenSumme.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ZwischenSumme_Changed
+            oldItem.Dispose()
+        Next
+
         bsiZwischenSumme.ItemLinks.Clear()
         ' The tag holds the subtotal level as a count of columns. An empty tag gives CInt("0") =
         ' 0, so nothing is checked; a level of 2 checks the items for columns 0 and 1.
