@@ -250,6 +250,12 @@ Partial Public Class F_Vertrag
     End Sub
 
     Private Sub InitReportsList()
+        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepTemplate.ItemLinks.Clear()
         Dim ddd = ""
         Dim DefTempEx = True
@@ -310,6 +316,12 @@ Partial Public Class F_Vertrag
         End If
         ' The template sub-menu is shown only when there is more than one choice.
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
+
+        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
+            oldItem.Dispose()
+        Next
 
         pmReportPreview.ItemLinks.Clear()
         ' The handler is removed before it may be added again below, so repeated calls do not
