@@ -520,6 +520,12 @@ Partial Public Class ucHabTabHabdaten
 #Region "Dokumente/Druck"
 
     Private Sub ModifyReportsList()
+        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         bsiRepTemplate.ItemLinks.Clear()
 
         Dim strPfadVorlagen As String = GetText("PFAD_HAB_VORLAGEN")
