@@ -433,6 +433,12 @@ Partial Public Class ucHabTabPolterdaten
         Dim vorlagenPfad As String
 
         'Die Liste der Reports neu aufbauen
+        For k As Integer = Me.bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiRepTemplate.ItemLinks(k).Item
+            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
+            oldItem.Dispose()
+        Next
+
         Me.bsiRepTemplate.ItemLinks.Clear()
 
         vorlagenPfad = C_Optionen.GetText("PFAD_HAB_VORLAGEN")
