@@ -7,6 +7,11 @@ Partial Public Class F_RechJournal
     ''' </summary>
     Private Sub InitSepaXSDList()
         Dim strSelected As String = bsiSepaXSD.Name
+        For k As Integer = bsiSepaXSD.ItemLinks.Count - 1 To 0 Step -1
+            Dim oldItem As DevExpress.XtraBars.BarItem = bsiSepaXSD.ItemLinks(k).Item
+            oldItem.Dispose()
+        Next
+
         bsiSepaXSD.ItemLinks.Clear()
         For Each strXsd As String In {"pain.008.001.02.xsd", "pain.008.001.08.xsd", "pain.008.002.02.xsd", "pain.008.001.02_GBIC_3.xsd", "pain.008.001.08_GBIC_5.xsd",
                                       "ISO.pain.001.001.03.austrian.003.xsd", "ISO.pain.001.001.03.austrian.004.xsd", "pain.001.002.03.xsd", "pain.001.001.03_GBIC_3.xsd",
