@@ -934,11 +934,9 @@ Public Class C_Gen_BRIRIVO_TDN : Inherits C_GenOld
             pstrJoinTable = " LEFT JOIN ADR ADR_FRACHTZAHLER ON ADR_FRACHTZAHLER.ID = LIEFERSCHEIN.ID_ADR_FRACHTZAHLER "
 
         Case 73
-            pstrFrom = GetFrom(pTyp, 15, pstrFrom)
             pstrJoinTable = " LEFT JOIN USERS On USERS.ID =  LIEFERSCHEIN.ID_USERS"
 
         Case 74
-            pstrFrom = GetFrom(pTyp, 15, pstrFrom)
             pstrJoinTable = " LEFT JOIN USERS USERS_AND On USERS_AND.ID =  LIEFERSCHEIN.ID_USERS_ANDERUNG"
 
         Case 75, 76
