@@ -1091,6 +1091,7 @@ Namespace JalreVik
 
                 Case 200
 
+                    pStrFrom = C_GenOld.GetFrom(pTyp, 22, pStrFrom)
                     ' Comma list of group codes per address, built the same way as NAT_VK. This
                     ' list keeps duplicates, while 201 and 202 use DISTINCT to drop repeated
                     ' names. The derived table yields one row per ADR.ID, so it adds no rows.
@@ -1100,6 +1101,7 @@ Namespace JalreVik
                                   " FROM ADR) ADR_GR_XML ON ADR_GR_XML.ID = ADR.ID"
                 Case 201
 
+                    pStrFrom = C_GenOld.GetFrom(pTyp, 22, pStrFrom)
                     strLeftJoin = "  LEFT JOIN (SELECT ADR.ID, STUFF((SELECT distinct ', ' + LTRIM(RTRIM(T_GR_ADRESS_UNTERBEREICH.KURZ)) " &
                                    "FROM ADR_GR INNER JOIN T_GR_ADRESS ON T_GR_ADRESS.ID = ADR_GR.ID_T_GR_ADRESS INNER JOIN T_GR_ADRESS_UNTERBEREICH ON T_GR_ADRESS_UNTERBEREICH.ID = T_GR_ADRESS.ID_T_GR_ADRESS_UNTERBEREICH " &
                                    "WHERE ADR_GR.ID_ADR = ADR.ID FOR XML PATH('')), 1, 2, '') UNTERBEREICH " &
@@ -1107,6 +1109,7 @@ Namespace JalreVik
 
 
                 Case 202
+                    pStrFrom = C_GenOld.GetFrom(pTyp, 22, pStrFrom)
                     strLeftJoin = "  LEFT JOIN (SELECT ADR.ID, STUFF((SELECT distinct ', ' + LTRIM(RTRIM(T_GR_ADRESS_BEREICH.KURZ)) " &
                                   "FROM ADR_GR INNER JOIN T_GR_ADRESS ON T_GR_ADRESS.ID = ADR_GR.ID_T_GR_ADRESS INNER JOIN T_GR_ADRESS_UNTERBEREICH ON T_GR_ADRESS_UNTERBEREICH.ID = T_GR_ADRESS.ID_T_GR_ADRESS_UNTERBEREICH INNER JOIN T_GR_ADRESS_BEREICH ON T_GR_ADRESS_BEREICH.ID = T_GR_ADRESS_UNTERBEREICH.ID_T_GR_ADRESS_BEREICH " &
                                   "WHERE ADR_GR.ID_ADR = ADR.ID FOR XML PATH('')), 1, 2, '') BEREICH " &
