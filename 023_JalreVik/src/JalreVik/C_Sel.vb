@@ -78,7 +78,7 @@ Public Class C_Sel
                 ' bracket never takes one.
                 If strWHEREpart = "" Or Right(strWHEREpart, 4) = " OR " Or Mid(strArray(i), 1, 1) = ")" Then
                     strWHEREpart = strWHEREpart & strBracket
-                ElseIf Right(Trim(strWHEREpart), 1) = "(" AndAlso strArray(i) = "(" Then
+                ElseIf Right(Trim(strWHEREpart), 1) = "(" AndAlso Mid(strArray(i), 1, 1) = "(" Then
                     strWHEREpart = strWHEREpart & strBracket
                 Else
                     strWHEREpart = strWHEREpart & " AND " & strBracket
