@@ -18,16 +18,21 @@ Public Class GenModuleRegistry
 
     Public Shared Function GetModule(moduleType As String) As GenModule
         Dim key = moduleType.ToUpper()
-        If Not _modules.ContainsKey(key) Then
-            Throw New InvalidOperationException($"Modul '{moduleType}' nie je zaregistrovaný")
-        End If
+        Dim entry As Lazy(Of GenModule) = Nothing
+        SyncLock _lock
+            If Not _modules.TryGetValue(key, entry) Then
+                Throw New InvalidOperationException($"Modul '{moduleType}' nie je zaregistrovaný")
+            End If
+        End SyncLock
         ' Lazy runs the factory once even when several threads ask for the module first, and then
         ' returns the same instance.
-        Return _modules(key).Value
+        Return entry.Value
     End Function
 
     Public Shared Function IsRegistered(moduleType As String) As Boolean
-        Return _modules.ContainsKey(moduleType.ToUpper())
+        SyncLock _lock
+            Return _modules.ContainsKey(moduleType.ToUpper())
+        End SyncLock
     End Function
 End Class
 
