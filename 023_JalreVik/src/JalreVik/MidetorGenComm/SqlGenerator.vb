@@ -234,7 +234,7 @@ Public Class SqlGenerator
         Dim fieldExpr = col.Field
 
         If col.ColumnReferences IsNot Nothing AndAlso col.ColumnReferences.Count > 0 Then
-            For Each refId In col.ColumnReferences
+            For Each refId In col.ColumnReferences.OrderByDescending(Function(r) r.ToString().Length)
                 Dim refCol = _module.GetColumn(refId)
                 If refCol IsNot Nothing Then
                     Dim refExpr As String = ResolveFieldExpression(refCol, False, False)
