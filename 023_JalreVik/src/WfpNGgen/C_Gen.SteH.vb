@@ -575,7 +575,6 @@ Public Class C_Gen_Steh
                 strColumn = " LEFT JOIN ACL ACL_ORG ON ACL_ORG.ID = STEH_PROTOKOLL_KOPF.ID_ACL_ORG "
 
             Case 98, 105, 106, 107
-                pStrFrom = GetFrom(pTyp, 39, pStrFrom)
                 strColumn = " LEFT JOIN OBRINO_KOPF On OBRINO_KOPF.ID =  STEH_PROTOKOLL_KOPF.ID_OBRINO_KOPF"
             Case 99, 100
                 ' Ids 99 to 104 take the FROM part for id 98 first, so the OBRINO_KOPF join is
