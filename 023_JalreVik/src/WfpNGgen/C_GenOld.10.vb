@@ -20,7 +20,7 @@ Partial Public Class C_GenOld
 		If pStrWhere <> "" Then
 			' The WHERE filter is stored in #TT_ID first, so the full-text queries and the main
 			' SELECT can all be limited to it.
-			PreSql = "SELECT HAB_KOPF.ID INTO #TT_ID FROM " & pStrFrom & " WHERE " & pStrWhere
+			PreSql = "SELECT HAB_KOPF.ID INTO #TT_ID FROM " & IIf(pStrFrom = "", "HAB_KOPF", pStrFrom) & " WHERE " & pStrWhere
 		End If
 
 		' Each searched table fills its own temp table. A head row matches when any of the three
