@@ -36,7 +36,7 @@ Partial Public Class C_GenOld
             Case "REPORT_CUSTOM"
                 mColString = "4;5"
             Case "BER_MEL", "TA_BM"
-                mColString = "2;7,5;6;33;38;14;15;20"
+                mColString = "2;7;5;6;33;38;14;15;20"
             Case "BER_MEL_VORLAGE"
                 mColString = "2"
             Case "TRANS_AUF"
