@@ -439,6 +439,7 @@ Partial Public Class C_GenOld
                                 strColumn = CStr(IIf(AllowAusgangRechData(), "CASE WHEN SUM(ISNULL(HAB.KUBATUR,0)) = 0 THEN NULL ELSE SUM(ERLOS_KURS.PREIS_ABSCHLAG)/SUM(HAB.KUBATUR) END", "CASE WHEN 1=1 THEN NULL ELSE SUM(ERLOS_KURS.PREIS_ABSCHLAG)/SUM(HAB.KUBATUR) END"))
                                 bAggregateFunction = False
                             End If
+                            bAggregateFunction = False
                         End If
 
                 End Select
