@@ -130,26 +130,26 @@ Partial Public Class C_GenOld
         ' IDs are fixed per table and do not follow line order: 19 sits between 10 and 11. Rows
         ' 12, 13 and 15 have no table and report NULL as the count.
         pBasicTableByRef =
-          "(SELECT 1 AS ID, N'" & lngSp("874") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_ME UNION ALL" &
-          " SELECT 2 AS ID, N'" & lngSp("4334") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_RINDENKZ UNION ALL" &
-          " SELECT 3 AS ID, N'" & lngSp("4335") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_HS UNION ALL" &
-          " SELECT 4 AS ID, N'" & lngSp("4344") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_HA UNION ALL" &
-          " SELECT 5 AS ID, N'" & lngSp("4336") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_GKL UNION ALL" &
-          " SELECT 6 AS ID, N'" & lngSp("4337") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_STKL UNION ALL" &
-          " SELECT 7 AS ID, N'" & lngSp("4338") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_PLZ_ORT UNION ALL" &
-          " SELECT 8 AS ID, N'" & lngSp("4339") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_RINDENABZUG UNION ALL" &
-          " SELECT 9 AS ID, N'" & lngSp("873") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT UNION ALL" &
-          " SELECT 10 AS ID, N'" & lngSp("4340") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT_MWH UNION ALL" &
-          " SELECT 19 AS ID, N'" & lngSp("4341") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT_TRANSP UNION ALL " &
-          " SELECT 11 AS ID, N'" & lngSp("4342") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_LAENGENSORTE UNION ALL" &
-          " SELECT 12 AS ID, N'" & lngSp("2023") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
-          " SELECT 13 AS ID, N'" & lngSp("2024") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
-          " SELECT 14 AS ID, N'" & lngSp("2590") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_T_KAT_ADRESS_JALVEVIA_ADRESS UNION ALL " &
-          " SELECT 15 AS ID, N'" & lngSp("2773") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
-          " SELECT 16 AS ID, N'" & lngSp("2873") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_TRANSPORTMITTEL_HOLZART_MENGE UNION ALL " &
-          " SELECT 17 AS ID, N'" & lngSp("4343") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_KURS_WAEHRUNG" &
+          "(SELECT 1 AS ID, N'" & Replace(lngSp("874"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_ME UNION ALL" &
+          " SELECT 2 AS ID, N'" & Replace(lngSp("4334"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_RINDENKZ UNION ALL" &
+          " SELECT 3 AS ID, N'" & Replace(lngSp("4335"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_ERFASSART_HS UNION ALL" &
+          " SELECT 4 AS ID, N'" & Replace(lngSp("4344"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_HA UNION ALL" &
+          " SELECT 5 AS ID, N'" & Replace(lngSp("4336"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_GKL UNION ALL" &
+          " SELECT 6 AS ID, N'" & Replace(lngSp("4337"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_HS_STKL UNION ALL" &
+          " SELECT 7 AS ID, N'" & Replace(lngSp("4338"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_PLZ_ORT UNION ALL" &
+          " SELECT 8 AS ID, N'" & Replace(lngSp("4339"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_RINDENABZUG UNION ALL" &
+          " SELECT 9 AS ID, N'" & Replace(lngSp("873"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT UNION ALL" &
+          " SELECT 10 AS ID, N'" & Replace(lngSp("4340"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT_MWH UNION ALL" &
+          " SELECT 19 AS ID, N'" & Replace(lngSp("4341"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_UFAKT_TRANSP UNION ALL " &
+          " SELECT 11 AS ID, N'" & Replace(lngSp("4342"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_LAENGENSORTE UNION ALL" &
+          " SELECT 12 AS ID, N'" & Replace(lngSp("2023"), "'", "''") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
+          " SELECT 13 AS ID, N'" & Replace(lngSp("2024"), "'", "''") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
+          " SELECT 14 AS ID, N'" & Replace(lngSp("2590"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_T_KAT_ADRESS_JALVEVIA_ADRESS UNION ALL " &
+          " SELECT 15 AS ID, N'" & Replace(lngSp("2773"), "'", "''") & "' AS NAME, NULL AS AUSWAHL UNION ALL " &
+          " SELECT 16 AS ID, N'" & Replace(lngSp("2873"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_TRANSPORTMITTEL_HOLZART_MENGE UNION ALL " &
+          " SELECT 17 AS ID, N'" & Replace(lngSp("4343"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_KURS_WAEHRUNG" &
           IIf(LanreTo.C_AppSettings.GetAppSettings(Of Boolean)("INCOTERM_MATRIX"),
-          " UNION ALL SELECT 18 AS ID, N'" & lngSp("3498") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_LIEFERART_KAT_ADRESS_INC_MATRIX", "") &
+          " UNION ALL SELECT 18 AS ID, N'" & Replace(lngSp("3498"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_LIEFERART_KAT_ADRESS_INC_MATRIX", "") &
           ") T "
 
       Case "TBL_FBW" ' Plaung Foerderband
@@ -211,20 +211,20 @@ Partial Public Class C_GenOld
         Dim lngSp As Collection = WfpLocCore.C_Loc.LoadColString(0, "1524,1525,1526,1527,1528,1529,1530,1531,1546,1547,1548,1549,1550,1551,1572", "")
         ' IDs are fixed and not contiguous, since 11 is not used.
         pBasicTableByRef =
-          "(SELECT 1 AS ID, N'" & lngSp("1524") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_BEREICH UNION ALL" &
-          " SELECT 2 AS ID, N'" & lngSp("1546") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_BETRIEBSNR UNION ALL" &
-          " SELECT 3 AS ID, N'" & lngSp("1547") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ERLOESGRUPPE UNION ALL" &
-          " SELECT 4 AS ID, N'" & lngSp("1525") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ERLOSART UNION ALL" &
-          " SELECT 5 AS ID, N'" & lngSp("1526") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_GRUPPE UNION ALL" &
-          " SELECT 6 AS ID, N'" & lngSp("1527") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENART UNION ALL" &
-          " SELECT 7 AS ID, N'" & lngSp("1548") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENFAKTOR UNION ALL" &
-          " SELECT 8 AS ID, N'" & lngSp("1528") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENTRAEGER UNION ALL" &
-          " SELECT 9 AS ID, N'" & lngSp("1529") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_LOHNARTEN UNION ALL" &
-          " SELECT 10 AS ID, N'" & lngSp("1549") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_MITARBEIT_FUNKT UNION ALL" &
-          " SELECT 12 AS ID, N'" & lngSp("1572") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSM_KLR_SOLLSTUNDEN UNION ALL" &
-          " SELECT 13 AS ID, N'" & lngSp("1551") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_STUNDENFAKTOR UNION ALL" &
-          " SELECT 14 AS ID, N'" & lngSp("1530") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_TAETIGKEIT UNION ALL" &
-          " SELECT 15 AS ID, N'" & lngSp("1531") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ZAHLART " &
+          "(SELECT 1 AS ID, N'" & Replace(lngSp("1524"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_BEREICH UNION ALL" &
+          " SELECT 2 AS ID, N'" & Replace(lngSp("1546"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_BETRIEBSNR UNION ALL" &
+          " SELECT 3 AS ID, N'" & Replace(lngSp("1547"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ERLOESGRUPPE UNION ALL" &
+          " SELECT 4 AS ID, N'" & Replace(lngSp("1525"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ERLOSART UNION ALL" &
+          " SELECT 5 AS ID, N'" & Replace(lngSp("1526"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_GRUPPE UNION ALL" &
+          " SELECT 6 AS ID, N'" & Replace(lngSp("1527"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENART UNION ALL" &
+          " SELECT 7 AS ID, N'" & Replace(lngSp("1548"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENFAKTOR UNION ALL" &
+          " SELECT 8 AS ID, N'" & Replace(lngSp("1528"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_KOSTENTRAEGER UNION ALL" &
+          " SELECT 9 AS ID, N'" & Replace(lngSp("1529"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_LOHNARTEN UNION ALL" &
+          " SELECT 10 AS ID, N'" & Replace(lngSp("1549"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_MITARBEIT_FUNKT UNION ALL" &
+          " SELECT 12 AS ID, N'" & Replace(lngSp("1572"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSM_KLR_SOLLSTUNDEN UNION ALL" &
+          " SELECT 13 AS ID, N'" & Replace(lngSp("1551"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_STUNDENFAKTOR UNION ALL" &
+          " SELECT 14 AS ID, N'" & Replace(lngSp("1530"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_TAETIGKEIT UNION ALL" &
+          " SELECT 15 AS ID, N'" & Replace(lngSp("1531"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_KLR_ZAHLART " &
           ") T"
 
       Case "TBL_ELD"
@@ -250,14 +250,14 @@ Partial Public Class C_GenOld
         Select Case pId
           Case 1, 2, 3
             pBasicTableByRef =
-              "(SELECT 1 AS ID, N'" & lngSp("1308") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_WUCHSREGION UNION ALL" &
-              " SELECT 2 AS ID, N'" & lngSp("1320") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_BHD_STUFEN UNION ALL " &
-              " SELECT 3 AS ID, N'" & lngSp("4729") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_WR_HA_TARIFNR UNION ALL " &
-              " SELECT 4 AS ID, N'" & lngSp("4730") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_TARIFTABELLE UNION ALL " &
-              " SELECT 5 AS ID, N'" & lngSp("4731") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_HS_GR UNION ALL " &
-              " SELECT 6 AS ID, N'" & lngSp("4732") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_HS_VERTEILUNG UNION ALL" &
-              " SELECT 7 AS ID, N'" & lngSp("4733") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_HS_VERT_GR UNION ALL" &
-              " SELECT 8 AS ID, N'" & lngSp("4734") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_VERFAHREN " &
+              "(SELECT 1 AS ID, N'" & Replace(lngSp("1308"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_WUCHSREGION UNION ALL" &
+              " SELECT 2 AS ID, N'" & Replace(lngSp("1320"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_BHD_STUFEN UNION ALL " &
+              " SELECT 3 AS ID, N'" & Replace(lngSp("4729"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_WR_HA_TARIFNR UNION ALL " &
+              " SELECT 4 AS ID, N'" & Replace(lngSp("4730"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_TARIFTABELLE UNION ALL " &
+              " SELECT 5 AS ID, N'" & Replace(lngSp("4731"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_STEH_HS_GR UNION ALL " &
+              " SELECT 6 AS ID, N'" & Replace(lngSp("4732"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_HS_VERTEILUNG UNION ALL" &
+              " SELECT 7 AS ID, N'" & Replace(lngSp("4733"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM TSP_STEH_HS_VERT_GR UNION ALL" &
+              " SELECT 8 AS ID, N'" & Replace(lngSp("4734"), "'", "''") & "' AS NAME, COUNT(ID) AS AUSWAHL FROM T_VERFAHREN " &
               ") T"
 
         End Select
