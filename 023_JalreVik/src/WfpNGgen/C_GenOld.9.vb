@@ -50,12 +50,12 @@ Partial Public Class C_GenOld
         Next
 
         If C_SharedData.isFullTextInstalled = False Then pFullText = ""
-        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''")
+        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''").Replace("""", " ")
 
         '1. WHERE
         Dim pSQL As String = ""
         If pStrWhere <> "" Then
-            pSQL = "Select ADR.ID INTO #TT_ID FROM " & pStrFrom & " WHERE " & pStrWhere & _
+            pSQL = "Select ADR.ID INTO #TT_ID FROM " & IIf(pStrFrom = "", "ADR", pStrFrom) & " WHERE " & pStrWhere & _
                    "   GROUP BY ADR.ID "
         End If
 
@@ -72,7 +72,7 @@ Partial Public Class C_GenOld
 
         ElseIf pStrWhere <> "" And pFullText = "" Then
             pSQL &= vbNewLine &
-                    " WHERE ADR.ID IN (SELECT ID FROM #TT_ID) GROUP BY " & pStrGroupBy
+                    " WHERE ADR.ID IN (SELECT ID FROM #TT_ID) GROUP BY " & IIf(pStrGroupBy = "", "ADR.ID", pStrGroupBy)
         Else
             pSQL &= vbNewLine &
                     " WHERE " &
@@ -103,11 +103,11 @@ Partial Public Class C_GenOld
 
 
         If C_SharedData.isFullTextInstalled = False Then pFullText = ""
-        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''")
+        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''").Replace("""", " ")
 
         '1. WHERE
         If pStrWhere <> "" Then
-            pSQL = "SELECT WARENKATALOG.ID INTO #TT_ID FROM " & pStrFrom & " WHERE " & pStrWhere & _
+            pSQL = "SELECT WARENKATALOG.ID INTO #TT_ID FROM " & IIf(pStrFrom = "", "WARENKATALOG", pStrFrom) & " WHERE " & pStrWhere & _
                    " GROUP BY WARENKATALOG.ID "
         End If
 
@@ -124,7 +124,7 @@ Partial Public Class C_GenOld
 
         ElseIf pStrWhere <> "" And pFullText = "" Then
             pSQL &= vbNewLine &
-                    " WHERE WARENKATALOG.ID IN (SELECT ID FROM #TT_ID) GROUP BY " & pStrGroupBy
+                    " WHERE WARENKATALOG.ID IN (SELECT ID FROM #TT_ID) GROUP BY " & IIf(pStrGroupBy = "", "WARENKATALOG.ID", pStrGroupBy)
         Else
             pSQL &= vbNewLine &
                     " WHERE " & IIf(pStrWhere = "", "", "WARENKATALOG.ID IN (SELECT ID FROM #TT_ID) AND ") &
@@ -157,12 +157,12 @@ Partial Public Class C_GenOld
     Public Shared Function SQLWPV(ByVal pStrSelect As String, ByVal pStrFrom As String, ByVal pStrWhere As String, ByVal pFullText As String) As String
 
         If C_SharedData.isFullTextInstalled = False Then pFullText = ""
-        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''")
+        If pFullText <> "" Then pFullText = pFullText.Replace("'", "''").Replace("""", " ")
 
         '1. WHERE
         Dim pSQL As String = ""
         If pStrWhere <> "" Then
-            pSQL = "SELECT WPV_KOPF.ID INTO #TT_ID FROM " & pStrFrom & " WHERE " & pStrWhere
+            pSQL = "SELECT WPV_KOPF.ID INTO #TT_ID FROM " & IIf(pStrFrom = "", "WPV_KOPF", pStrFrom) & " WHERE " & pStrWhere
         End If
 
         If pFullText <> "" Then
