@@ -628,6 +628,9 @@ Public Class C_Gen_BM
             Case 41
                 GetColumn = "BM_KOPF_FREE.FREINUM1"
                 pstrFormatByRef = "0.00"
+            Case 42
+                GetColumn = "BM_KOPF_FREE.FREINUM2"
+                pstrFormatByRef = "0.00"
             Case 43
                 GetColumn = "BM_KOPF_FREE.FREINUM3"
                 pstrFormatByRef = "0.00"
@@ -1486,11 +1489,10 @@ Public Class C_Gen_BM
                 AddJoinTable = " LEFT JOIN USERS BM_USERS_FREIGABE ON BM_USERS_FREIGABE.ID = BM_KOPF.ID_USERS_FREIGABE"
                 '' Seite Freifelder
             Case 30 To 50
-                ' This is the only INNER JOIN in the method. Once any id from 30 to 65 is in the
-                ' query, header rows without a BM_KOPF_FREE row drop out of the result instead of
-                ' showing NULL. Ids 51 to 65 request id 30 first, so their T_RELTABLE joins always
+                ' Header rows without a BM_KOPF_FREE row stay in the result and show NULL.
+                ' Ids 51 to 65 request id 30 first, so their T_RELTABLE joins always
                 ' follow this one.
-                AddJoinTable = " INNER JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID"
+                AddJoinTable = " LEFT JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID"
             Case 51, 56, 61
                 ' Ids 51 (Kurz), 56 (Lang) and 61 (Beschreibung) share the T_RELTABLE1 join. Id 30
                 ' is requested first because the ON clause reads BM_KOPF_FREE, which the 30 To 50
