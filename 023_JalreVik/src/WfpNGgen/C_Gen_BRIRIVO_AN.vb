@@ -658,10 +658,8 @@ Public Class C_Gen_BRIRIVO_AN
                 strFromToAdd = " LEFT JOIN ADR ADR_FRACHTZAHLER ON ADR_FRACHTZAHLER.ID = ANNAHMESCHEIN.ID_ADR_FRACHTZAHLER "
 
             Case 73
-                pStrFrom = C_GenOld.GetFrom(pTyp, 15, pStrFrom)
                 strFromToAdd = " LEFT JOIN USERS On USERS.ID =  ANNAHMESCHEIN.ID_USERS"
             Case 74
-                pStrFrom = C_GenOld.GetFrom(pTyp, 15, pStrFrom)
                 strFromToAdd = " LEFT JOIN USERS USERS_AND On USERS_AND.ID =  ANNAHMESCHEIN.ID_USERS_ANDERUNG"
 
             Case 75, 76
