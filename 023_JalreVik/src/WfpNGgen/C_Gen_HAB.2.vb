@@ -864,9 +864,9 @@ Partial Public Class C_Gen_HAB
                 ' removes or multiplies rows. Its ID is NULL when the head has no EVU details.
                 strJoin = " outer apply (select MIN(CED_MIN.ID) AS ID FROM CIM_EVU_DETAIL CED_MIN INNER JOIN CIM_EVU ON CIM_EVU.ID = CED_MIN.ID_CIM_EVU WHERE CIM_EVU.ID_CIM_KOPF = CIM_KOPF.ID) CED_MIN "
                 ' This matches FB_versandbhf.bhfnr against T_BAHN_STATION.NUMMER, limited to
-                ' stations referenced by this head's EVU details. Without TOP, the apply can
-                ' return several rows, and each one adds a result row.
-                strJoin += " outer apply (select TBS.ID from T_BAHN_STATION TBS left join CIM_EVU CE on CE.ID_CIM_KOPF = CIM_KOPF.ID left join CIM_EVU_DETAIL CED on CED.ID_CIM_EVU = CE.ID WHERE TBS.NUMMER = FB_versandbhf.bhfnr AND TBS.ID = CED.ID_T_BAHN_STATION) T_BAHN_STATION_VERSAND "
+                ' stations referenced by this head's EVU details. TOP 1 keeps the apply to one
+                ' row, the station with the lowest ID, so it never adds result rows.
+                strJoin += " outer apply (select TOP 1 TBS.ID from T_BAHN_STATION TBS left join CIM_EVU CE on CE.ID_CIM_KOPF = CIM_KOPF.ID left join CIM_EVU_DETAIL CED on CED.ID_CIM_EVU = CE.ID WHERE TBS.NUMMER = FB_versandbhf.bhfnr AND TBS.ID = CED.ID_T_BAHN_STATION ORDER BY TBS.ID) T_BAHN_STATION_VERSAND "
                 strJoin += " LEFT JOIN T_BAHN_STATION CIM_T_BAHN_STATION On CIM_T_BAHN_STATION.ID = T_BAHN_STATION_VERSAND.ID "
             Case 900, 901
                 pStrFrom = GetFrom(pTyp, 835, pStrFrom)
