@@ -560,8 +560,8 @@ Namespace WfpNGgen
                 Case 816
                     strColName = "OBRINO_AA_KOPF.DATUM_GESPERRT"
                     pstrFormatByRef = "dd.MM.yyyy"
-                ' Same alias as id 11, joined in GetFrom through OBRINO_KOPF.ID_USERS_FREIGABE.
-                Case 817 : strColName = "USERS_FREIGABE.KURZ"
+                ' Own alias, joined in GetFrom through OBRINO_AA_KOPF.ID_USERS_FREIGABE.
+                Case 817 : strColName = "USERS_FREIGABE_AA.KURZ"
                 Case 818 : strColName = "USERS_GESPERRT_AA.KURZ"
                 Case 819 : strColName = "OBRINO_AA_KOPF.FREITEXT1"
                 Case 820 : strColName = "OBRINO_AA_KOPF.FREITEXT2"
@@ -617,10 +617,9 @@ Namespace WfpNGgen
                     strTableName = " LEFT JOIN USERS USERS_AND ON USERS_AND.ID = OBRINO_KOPF.ID_USERS_ANDERUNG "
                 Case 9
                     strTableName = " LEFT JOIN ACL ACL_ORG  ON ACL_ORG.ID = OBRINO_KOPF.ID_ACL_ORG "
-                ' Id 817 shares alias and join with id 11. Both therefore resolve through
-                ' OBRINO_KOPF.ID_USERS_FREIGABE, and the join appears once when both are chosen.
-                ' Editing this join changes both columns.
-                Case 11, 817
+                ' Id 817 reads the release user of the work order head under its own alias, so it
+                ' and id 11 can be chosen together.
+                Case 11
                     strTableName = " LEFT JOIN USERS USERS_FREIGABE ON USERS_FREIGABE.ID = OBRINO_KOPF.ID_USERS_FREIGABE "
                 Case 13
                     strTableName = " LEFT JOIN USERS USERS_GESPERRT ON USERS_GESPERRT.ID = OBRINO_KOPF.ID_USERS_GESPERRT "
@@ -759,20 +758,23 @@ Namespace WfpNGgen
                 Case 806
                     pStrFrom = C_GenOld.GetFrom(pTyp, 800, pStrFrom)
                     strTableName = "  LEFT JOIN ADR ADR_KOORDINATOR ON ADR_KOORDINATOR.ID = OBRINO_AA_KOPF.ID_ADR_KOORDINATOR "
+                Case 817
+                    pStrFrom = C_GenOld.GetFrom(pTyp, 800, pStrFrom)
+                    strTableName = " LEFT JOIN USERS USERS_FREIGABE_AA ON USERS_FREIGABE_AA.ID = OBRINO_AA_KOPF.ID_USERS_FREIGABE "
                 Case 818
                     pStrFrom = C_GenOld.GetFrom(pTyp, 800, pStrFrom)
                     strTableName = " LEFT JOIN USERS USERS_GESPERRT_AA ON USERS_GESPERRT_AA.ID = OBRINO_AA_KOPF.ID_USERS_GESPERRT "
                 ' Ids 809 to 811 share one identical join text, so choosing two or three of them
                 ' still joins T only once. T is built from five per-table sums grouped by
-                ' ID_OBRINO_KOPF and combined with UNION ALL. M is not summed again, so a head with
-                ' rows in two plan tables joins two T rows. Example: OBRINO_PLAN_HOLZEINSCHLAG
-                ' MASSE_SOLL totals of 10 and OBRINO_PLAN_PFLEGE totals of 3 for one head give two
-                ' rows, 10 and 3, not 13. T hangs off OBRINO_KOPF.ID, so these columns need neither
+                ' ID_OBRINO_KOPF and combined with UNION ALL. M is summed again per head, so a head
+                ' with rows in two plan tables joins one T row. Example: OBRINO_PLAN_HOLZEINSCHLAG
+                ' MASSE_SOLL totals of 10 and OBRINO_PLAN_PFLEGE totals of 3 for one head give one
+                ' row of 13. T hangs off OBRINO_KOPF.ID, so these columns need neither
                 ' the 800 join nor any plan-table join. The tabs and line breaks only shape the
                 ' SQL, but they are part of the text the InStr check compares.
                 Case 809, 810, 811 ' die Summen sind hier versuchsweise !!! aufgenommen, sie koennen dann in getColumn auskommentiert werden
                     strTableName = " " & vbCrLf &
-                        vbTab & "            LEFT JOIN (select ID_OBRINO_KOPF, MASSE_SOLL, FLAECHE_SOLL_FBW, AUFWAND_SOLL from (" & vbCrLf &
+                        vbTab & "            LEFT JOIN (select ID_OBRINO_KOPF, SUM(MASSE_SOLL) MASSE_SOLL, SUM(FLAECHE_SOLL_FBW) FLAECHE_SOLL_FBW, SUM(AUFWAND_SOLL) AUFWAND_SOLL from (" & vbCrLf &
                         vbTab & vbTab & vbTab & vbTab & "SELECT ID_OBRINO_KOPF, SUM(MASSE_SOLL) MASSE_SOLL,SUM( FLAECHE_SOLL_FBW) FLAECHE_SOLL_FBW, SUM(AUFWAND_SOLL) AUFWAND_SOLL FROM OBRINO_PLAN_HOLZEINSCHLAG GROUP BY ID_OBRINO_KOPF" & vbCrLf &
                         vbTab & vbTab & vbTab & vbTab & "union all" & vbCrLf &
                         vbTab & vbTab & vbTab & vbTab & "SELECT ID_OBRINO_KOPF, SUM(MASSE_SOLL) MASSE_SOLL,SUM( FLAECHE_SOLL_FBW) FLAECHE_SOLL_FBW, SUM(AUFWAND_SOLL) AUFWAND_SOLL FROM OBRINO_PLAN_KAEFER GROUP BY ID_OBRINO_KOPF" & vbCrLf &
@@ -782,7 +784,7 @@ Namespace WfpNGgen
                         vbTab & vbTab & vbTab & vbTab & "SELECT ID_OBRINO_KOPF, SUM(MASSE_SOLL) MASSE_SOLL,SUM( FLAECHE_SOLL_FBW) FLAECHE_SOLL_FBW, SUM(AUFWAND_SOLL) AUFWAND_SOLL FROM OBRINO_PLAN_PFLEGE GROUP BY ID_OBRINO_KOPF" & vbCrLf &
                         vbTab & vbTab & vbTab & vbTab & "union all" & vbCrLf &
                         vbTab & vbTab & vbTab & vbTab & "SELECT ID_OBRINO_KOPF, SUM(MASSE_SOLL) MASSE_SOLL,SUM( FLAECHE_SOLL_FBW) FLAECHE_SOLL_FBW, SUM(AUFWAND_SOLL) AUFWAND_SOLL FROM OBRINO_PLAN_SONSTIGE GROUP BY ID_OBRINO_KOPF" & vbTab & vbTab & vbTab & vbCrLf &
-                        vbTab & vbTab & vbTab & "    ) M" & vbCrLf &
+                        vbTab & vbTab & vbTab & "    ) M GROUP BY ID_OBRINO_KOPF" & vbCrLf &
                         vbTab & vbTab & "        ) T ON T.ID_OBRINO_KOPF = OBRINO_KOPF.ID "
 
             End Select
