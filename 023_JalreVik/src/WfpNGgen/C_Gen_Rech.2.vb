@@ -344,7 +344,7 @@ Partial Public Class C_Gen_Rech
                 strLeftJoin = " LEFT JOIN USERS USERS_HAB ON USERS_HAB.ID = HAB.ID_USERS "
             Case 246
                 pStrFrom = GetFrom(pTyp, 239, pStrFrom)
-                strLeftJoin = " LEFT JOIN USERS USERS_AND_HAB ON USERS_AND_HAB.ID = HAB.ID_USERS "
+                strLeftJoin = " LEFT JOIN USERS USERS_AND_HAB ON USERS_AND_HAB.ID = HAB.ID_USERS_ANDERUNG "
             Case 250, 251 ' Hab_Erfassungsart
                 pStrFrom = GetFrom(pTyp, 239, pStrFrom)
                 strLeftJoin = " LEFT JOIN T_ERFASSUNGSART ON T_ERFASSUNGSART.ID = HAB.ID_T_ERFASSUNGSART "
@@ -977,11 +977,12 @@ Partial Public Class C_Gen_Rech
                         If AlHAB(x).ColId = pId Then
                             pStrFrom = GetFrom(pTyp, 239, pStrFrom)
                             ' SqlAddTable is a shared prerequisite. It is placed before
-                            ' SqlJoinTable only when pStrFrom does not already contain it. This
+                            ' SqlJoinTable only when neither pStrFrom nor the joins built so far
+                            ' already contain it. This
                             ' loop has no Exit For, so later entries with the same ColId are still
                             ' processed.
-                            If InStr(pStrFrom, AlHAB(x).SqlAddTable) = 0 Then
-                                strLeftJoin = AlHAB(x).SqlAddTable
+                            If InStr(pStrFrom & strLeftJoin, AlHAB(x).SqlAddTable) = 0 Then
+                                strLeftJoin = strLeftJoin & AlHAB(x).SqlAddTable
                             End If
                             strLeftJoin = strLeftJoin & AlHAB(x).SqlJoinTable
                         End If
