@@ -1398,7 +1398,7 @@ Namespace WfpNGgen
                 Case 702 'lCol_ERFASSER_KURZ_Los.ItemIndex
                     GetColumn = "USERS_LOS.KURZ"
                 Case 703 'lCol_ANDERER_KURZ_Los.ItemIndex
-                    GetColumn = "USERS_AND_LOS.LANG"
+                    GetColumn = "USERS_AND_LOS.KURZ"
                 Case 704 'lCol_Datum_Los.ItemIndex
                     GetColumn = "HAB_LOS_KOPF.DATUM"
                     pstrFormatByRef = "dd.MM.yyyy"
