@@ -571,7 +571,7 @@ Public Class C_Gen_ZeitErfassung
                 ' USERS is joined a second time under its own alias, so the changing user does not
                 ' clash with the booking user of id 4.
                 StrAddTables = " LEFT JOIN USERS USERS_AND ON USERS_AND.ID = ZEIT_ERFASSUNG.ID_USERS_ANDERUNG"
-            Case 9, 30, 114, 115, 116, 119, 120, 121, 158
+            Case 9, 30, 114, 115, 116, 117, 119, 120, 121, 158
                 StrAddTables = " LEFT JOIN AUFTRAG_KOPF ON AUFTRAG_KOPF.ID = ZEIT_ERFASSUNG.ID_AUFTRAG_KOPF"
             Case 10, 31
                 ' The worker joins ADR without an alias. Capturer, releaser and order addresses
