@@ -859,7 +859,6 @@ Public Class C_Gen_ADR_New
         b.AddColumn(408, "T_RELTABLE3.KURZ").WithLocStringIds({"4691"}).WithCaptionGroup(capLohn) _
             .WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE3 ON T_RELTABLE3.ID = ADR_ARB_LOHN.ID_T_RELTABLE3").DependsOn(351).Build()
         b.AddColumn(409, "T_RELTABLE4.KURZ").WithLocStringIds({"4692"}).WithCaptionGroup(capLohn) _
-            .WithFormat("dd.MM.yyyy") _
             .WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE4 ON T_RELTABLE4.ID = ADR_ARB_LOHN.ID_T_RELTABLE4").DependsOn(351).Build()
         b.AddColumn(410, "T_RELTABLE5.KURZ").WithLocStringIds({"4693"}).WithCaptionGroup(capLohn) _
             .WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE5 ON T_RELTABLE5.ID = ADR_ARB_LOHN.ID_T_RELTABLE5").DependsOn(351).Build()
@@ -878,23 +877,23 @@ Public Class C_Gen_ADR_New
         b.AddColumn(420, "").WithCaptionGroup(capLager) _
             .WithJoin("LEFT JOIN ADR_LAGERPLATZ ON ADR_LAGERPLATZ.ID_ADR = ADR.ID").Build()
         ' Column 420 above carries ADR_LAGERPLATZ, so an address appears once per storage place.
-        b.AddColumn(421, "ADR_LAGERPLATZ.LAGERNAME").WithLocStringIds({"2143"}).WithCaptionGroup(capLohn).DependsOn(420).Build()
-        b.AddColumn(422, "ADR_LAGERPLATZ.ORT").WithLocStringIds({"2151"}).WithCaptionGroup(capLohn).DependsOn(420).Build()
-        b.AddColumn(423, "ADR_LAGERPLATZ.PLZ").WithLocStringIds({"2145"}).WithCaptionGroup(capLohn).DependsOn(420).Build()
-        b.AddColumn(424, "ADR_LAGERPLATZ.STRASSE").WithLocStringIds({"2144"}).WithCaptionGroup(capLohn).DependsOn(420).Build()
-        b.AddColumn(425, "ADR_LAGERPLATZ.TECH_EMAIL").WithLocStringIds({"2146"}).WithCaptionGroup(capLohn).DependsOn(420).Build()
-        b.AddColumn(426, "T_NATIONEN_LAGER.KURZ_NATIO").WithLocStringIds({"2147"}).WithCaptionGroup(capLohn) _
+        b.AddColumn(421, "ADR_LAGERPLATZ.LAGERNAME").WithLocStringIds({"2143"}).WithCaptionGroup(capLager).DependsOn(420).Build()
+        b.AddColumn(422, "ADR_LAGERPLATZ.ORT").WithLocStringIds({"2151"}).WithCaptionGroup(capLager).DependsOn(420).Build()
+        b.AddColumn(423, "ADR_LAGERPLATZ.PLZ").WithLocStringIds({"2145"}).WithCaptionGroup(capLager).DependsOn(420).Build()
+        b.AddColumn(424, "ADR_LAGERPLATZ.STRASSE").WithLocStringIds({"2144"}).WithCaptionGroup(capLager).DependsOn(420).Build()
+        b.AddColumn(425, "ADR_LAGERPLATZ.TECH_EMAIL").WithLocStringIds({"2146"}).WithCaptionGroup(capLager).DependsOn(420).Build()
+        b.AddColumn(426, "T_NATIONEN_LAGER.KURZ_NATIO").WithLocStringIds({"2147"}).WithCaptionGroup(capLager) _
             .WithJoin("LEFT JOIN T_NATIONEN T_NATIONEN_LAGER ON T_NATIONEN_LAGER.ID = ADR_LAGERPLATZ.ID_T_NATIONEN").DependsOn(420).Build()
-        b.AddColumn(427, "T_BUNDESLAND_LAGER.KURZ").WithLocStringIds({"2148"}).WithCaptionGroup(capLohn) _
+        b.AddColumn(427, "T_BUNDESLAND_LAGER.KURZ").WithLocStringIds({"2148"}).WithCaptionGroup(capLager) _
             .WithJoin("LEFT JOIN T_BUNDESLAND T_BUNDESLAND_LAGER ON T_BUNDESLAND_LAGER.ID = ADR_LAGERPLATZ.ID_T_BUNDESLAND").DependsOn(420).Build()
 
         ' GEO_POS_LAGER is a separate alias from GEO_POS_ADR, so address and storage coordinates
         ' can be selected together. Columns 429 to 431 depend on this column.
-        b.AddColumn(428, "dbo.GetCoordinate_Y(GEO_POS_LAGER.GEO)").WithLocStringIds({"1874"}).WithCaptionGroup(capLohn).WithFormat("0f") _
+        b.AddColumn(428, "dbo.GetCoordinate_Y(GEO_POS_LAGER.GEO)").WithLocStringIds({"1874"}).WithCaptionGroup(capLager).WithFormat("0f") _
             .WithJoin("LEFT JOIN GEO_POSITION GEO_POS_LAGER ON GEO_POS_LAGER.ID = ADR_LAGERPLATZ.ID_GEO_POSITION").DependsOn(420).Build()
-        b.AddColumn(429, "dbo.GetCoordinate_X(GEO_POS_LAGER.GEO)").WithLocStringIds({"1875"}).WithCaptionGroup(capLohn).WithFormat("0f").DependsOn(428).Build()
-        b.AddColumn(430, "dbo.GetCoordinate_Y_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds({"1845"}).WithCaptionGroup(capLohn).DependsOn(428).Build()
-        b.AddColumn(431, "dbo.GetCoordinate_X_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds({"1846"}).WithCaptionGroup(capLohn).DependsOn(428).Build()
+        b.AddColumn(429, "dbo.GetCoordinate_X(GEO_POS_LAGER.GEO)").WithLocStringIds({"1875"}).WithCaptionGroup(capLager).WithFormat("0f").DependsOn(428).Build()
+        b.AddColumn(430, "dbo.GetCoordinate_Y_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds({"1845"}).WithCaptionGroup(capLager).DependsOn(428).Build()
+        b.AddColumn(431, "dbo.GetCoordinate_X_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds({"1846"}).WithCaptionGroup(capLager).DependsOn(428).Build()
         b.AddColumn(432, "ADR.TECH_EMAIL").WithLocStringIds({"2271"}).WithCaptionGroup(capAdr).Build()
 
         b.AddColumn(433, "T_BLZ.BIC").WithLocStringIds({"66"}).WithCaptionGroup(capBank).DependsOn(130).Build()
