@@ -4,6 +4,7 @@ Imports Wfp.Comp
 Imports Wfp.G_GlDx.G_Chart
 Imports WfpCommGl.G_GlDx.G_Controls
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Wfp
 Imports WfpCommGl.Comm
 Imports WfpCommGl.Structs
@@ -489,10 +490,10 @@ Public Class SqlGenerator
                 If refColumn IsNot Nothing Then
                     ' Pre referencie použijeme Field bez agregácie
                     Dim refExpression = ResolveFieldExpression(refColumn, False, False)
-                    ' This is a plain text replacement. An @ID whose column is not in the module
+                    ' Each @ID is replaced only as a whole token. An @ID whose column is not in the module
                     ' stays in the SQL unchanged. A referenced column is always inlined without
                     ' its aggregate, and its own references are resolved recursively first.
-                    fieldExpression = fieldExpression.Replace($"@{refId}", refExpression)
+                    fieldExpression = Regex.Replace(fieldExpression, $"@{refId}(?!\d)", Function(m) refExpression)
                 End If
             Next
         End If
@@ -517,7 +518,7 @@ Public Class SqlGenerator
     ''' Pridá stĺpec do GROUP BY časti
     ''' </summary>
     Private Sub AddToGroupBy(col As GenColumn)
-        If Not _useGrouping Then Return
+        If Not _useGrouping OrElse Not col.IncludeInGroupBy Then Return
 
         Dim agregate As String
         ' _useGrouping is always True here because of the guard above. Non-aggregated columns
@@ -532,7 +533,7 @@ Public Class SqlGenerator
     Private Sub AddToOrderBy(col As GenColumn)
         ' ORDER BY repeats the GROUP BY list and is built only when grouping. Without grouping the
         ' query has no ORDER BY.
-        If Not _useGrouping Then Return
+        If Not _useGrouping OrElse Not col.IncludeInGroupBy Then Return
 
         Dim agregate As String
         agregate = ResolveFieldExpression(col, _useGrouping, True)
