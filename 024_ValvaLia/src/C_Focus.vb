@@ -31,7 +31,7 @@ Public Class C_Focus
                 If frm.Controls.Item(i).GetType.FullName = "DevExpress.XtraBars.Ribbon.RibbonControl" Then rcM = frm.Controls.Item(i)
             Next i
         End If
-        frm.BeginInvoke(Sub() bbi_focus(focusObj, rcM))
+        If Not frm.IsDisposed AndAlso frm.IsHandleCreated Then frm.BeginInvoke(Sub() bbi_focus(focusObj, rcM))
     End Sub
     Private Shared Sub bbi_focus(ByVal obj As Object, rc As RibbonControl)
         Dim _typ As String = obj.GetType.FullName
