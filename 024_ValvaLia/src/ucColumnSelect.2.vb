@@ -23,6 +23,8 @@ Public Class ucColumnSelect
     Private strInfo As String
     Private strErrMsg As String = "Kein Spaltenattribut ausgewählt."
     Private lColumns As New List(Of MyList)
+    Private fntGroup As Font
+    Private fntField As Font
 
     Private Class myCompareClass
 
@@ -237,7 +239,9 @@ Public Class ucColumnSelect
             Me.gcInfo.Visible = False
             Me.gcFields.Dock = DockStyle.Fill
         Else
-            Me.lcInfo.Width = Drawing.Graphics.FromHwnd(Me.lcInfo.Handle).MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize().Width
+            Using g As Drawing.Graphics = Drawing.Graphics.FromHwnd(Me.lcInfo.Handle)
+                Me.lcInfo.Width = g.MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize().Width
+            End Using
             lcInfo.Appearance.Image = SystemIcons.Information.ToBitmap
         End If
 
@@ -370,7 +374,9 @@ Public Class ucColumnSelect
         Else
             ' The width limit is the parent form width minus 10, so the control must sit on a form
             ' when Run is called with info text.
-            Me.lcInfo.Width = Drawing.Graphics.FromHwnd(Me.lcInfo.Handle).MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize().Width
+            Using g As Drawing.Graphics = Drawing.Graphics.FromHwnd(Me.lcInfo.Handle)
+                Me.lcInfo.Width = g.MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize().Width
+            End Using
             lcInfo.Appearance.Image = SystemIcons.Information.ToBitmap
         End If
 
@@ -598,7 +604,9 @@ Public Class ucColumnSelect
     Private Sub tlFields_NodeCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tlFields.NodeCellStyle
 
         ' Group nodes are shown in bold and field leaves in regular type.
-        e.Appearance.Font = New Font(e.Appearance.Font, CInt(IIf(e.Node.HasChildren, FontStyle.Bold, FontStyle.Regular)))
+        If fntGroup Is Nothing Then fntGroup = New Font(e.Appearance.Font, FontStyle.Bold)
+        If fntField Is Nothing Then fntField = New Font(e.Appearance.Font, FontStyle.Regular)
+        e.Appearance.Font = If(e.Node.HasChildren, fntGroup, fntField)
 
     End Sub
 
@@ -622,6 +630,7 @@ Public Class ucColumnSelect
         Dim destinationTreeList As TreeListNode = tl.CalcHitInfo(tlPosition).Node
 
         Dim intValueToMoveTreeList As Integer = tl.GetNodeIndex(destinationTreeList)
+        If destinationTreeList Is Nothing Then intValueToMoveTreeList = tl.Nodes.Count - 1
         ' Cleared after the index is read, so the copy is added at the root rather than as a child
         ' of the drop target.
         destinationTreeList = Nothing
@@ -954,6 +963,11 @@ Public Class ucColumnSelect
 
     End Sub
 
+    Private Sub ucColumnSelect_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If fntGroup IsNot Nothing Then fntGroup.Dispose()
+        If fntField IsNot Nothing Then fntField.Dispose()
+    End Sub
+
     Private Sub tlFields_CalcNodeDragImageIndex(sender As Object, e As CalcNodeDragImageIndexEventArgs) Handles tlFields.CalcNodeDragImageIndex
         e.ImageIndex = -1
     End Sub
@@ -965,7 +979,7 @@ Public Class ucColumnSelect
 
         Dim sourceTreeList As TreeListNode = e.Data.GetData(GetType(TreeListNode))
 
-        If sourceTreeList.TreeList.Name = Me.tlChoosenFields.Name Then
+        If sourceTreeList IsNot Nothing AndAlso sourceTreeList.TreeList.Name = Me.tlChoosenFields.Name Then
             e.Effect = DragDropEffects.Copy
         Else
             e.Effect = DragDropEffects.None
