@@ -18,6 +18,8 @@ Public Class ucColumnSelect
     Private strInfo As String
     Private strErrMsg As String = "Kein Spaltenattribut ausgewählt."
     Private lColumns As New List(Of ModuleConfigColumn)
+    Private fntNodeBold As Font
+    Private fntNodeRegular As Font
 
 
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
@@ -260,7 +262,9 @@ Public Class ucColumnSelect
         Else
             ' Needs a parent form whenever an info text is set. The label gets the text's measured
             ' width, wrapped at 10 pixels less than the form width.
-            Me.lcInfo.Width = Graphics.FromHwnd(Me.lcInfo.Handle).MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize.Width   'Label Breite bestimmen
+            Using g As Graphics = Graphics.FromHwnd(Me.lcInfo.Handle)
+                Me.lcInfo.Width = g.MeasureString(Me.lcInfo.Text, Me.lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize.Width   'Label Breite bestimmen
+            End Using
             Me.lcInfo.Appearance.Image = SystemIcons.Information.ToBitmap
         End If
 
@@ -485,7 +489,22 @@ Public Class ucColumnSelect
 
     End Sub
     Private Sub tlFields_NodeCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tlFields.NodeCellStyle
-        e.Appearance.Font = New Font(e.Appearance.Font, IIf(e.Node.HasChildren, FontStyle.Bold, FontStyle.Regular))
+        If fntNodeBold Is Nothing Then
+            fntNodeBold = New Font(e.Appearance.Font, FontStyle.Bold)
+            fntNodeRegular = New Font(e.Appearance.Font, FontStyle.Regular)
+        End If
+        e.Appearance.Font = If(e.Node.HasChildren, fntNodeBold, fntNodeRegular)
+    End Sub
+
+    Private Sub ucColumnSelect_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If fntNodeBold IsNot Nothing Then
+            fntNodeBold.Dispose()
+            fntNodeBold = Nothing
+        End If
+        If fntNodeRegular IsNot Nothing Then
+            fntNodeRegular.Dispose()
+            fntNodeRegular = Nothing
+        End If
     End Sub
 
     Private Sub tlChoosenFields_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tlChoosenFields.DoubleClick
@@ -507,6 +526,7 @@ Public Class ucColumnSelect
         Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = DirectCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
         Dim nodetarget As DevExpress.XtraTreeList.Nodes.TreeListNode = tl.CalcHitInfo(pt).Node
         Dim targetIndex As Integer = tl.GetNodeIndex(nodetarget)
+        If nodetarget Is Nothing Then targetIndex = tl.Nodes.Count - 1
         ' Cleared so the copy is appended at root level. The chosen list is flat, and OK reads
         ' only root nodes.
         nodetarget = Nothing
@@ -564,6 +584,7 @@ Public Class ucColumnSelect
         Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = DirectCast( _
             e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)),  _
             DevExpress.XtraTreeList.Nodes.TreeListNode)
+        If node Is Nothing Then Return
         Dim nodeTree As DevExpress.XtraTreeList.TreeList = node.TreeList
 
 
