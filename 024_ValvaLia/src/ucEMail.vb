@@ -209,11 +209,12 @@ Public Class ucEmail
             Dim i As Integer
             For i = 0 To checkMailList.Items.Count - 1
                 ' A CheckState of 1 means the item is ticked. Ticked addresses are appended, and
-                ' unticked ones are removed from the text by plain string replacement.
+                ' unticked ones are removed wherever a ";"-separated entry matches them exactly.
                 If checkMailList.Items(i).CheckState = 1 Then
                     tmpList &= ";" & CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString
                 Else
-                    tmpList = Replace(tmpList, CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString, "")
+                    Dim tmpMail As String = CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString
+                    tmpList = String.Join(";", Split(tmpList, ";").Where(Function(m) m.Trim <> tmpMail).ToArray)
                 End If
             Next
             Dim Msg As String = ""

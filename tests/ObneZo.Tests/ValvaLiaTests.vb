@@ -218,4 +218,17 @@ Public Class ValvaLiaMailTests
         Assert.Equal("Angebot", sent.MailSubject)
         Assert.Equal("Guten Tag", sent.MailBody)
     End Sub
+
+    <Fact>
+    Public Sub UntickingAnAddress_KeepsAnAddressThatEndsWithIt()
+        Dim cfg As New CalbeTra.C_MailConfigaration("smtp.example.de", "25") With {.SmtpUserName = "user@example.de", .SmtpFrom = "office@example.de"}
+        Dim client As New CalbeTra.C_MailClient(cfg, New CalbeTra.C_MailData("anna@example.de;hubert@example.de;bert@example.de"))
+        Using form As New Form, uc As New ValvaLia.ucEmail
+            form.Controls.Add(uc)
+            form.Show()
+            uc.run(client)
+            Pick(uc, "lcTo", {True, True, False})   ' bert is taken out of To, hubert stays
+            Assert.Equal({"anna@example.de", "hubert@example.de"}, Find(Of ValvaLia.TEPopUp.TextEditPopUp)(uc, "teTo").Items)
+        End Using
+    End Sub
 End Class
