@@ -39,13 +39,19 @@ Partial Public Class ucPDF_Signature
             ' If no image was chosen, a white 250 x 90 bitmap with the signer's subject text is
             ' drawn instead.
             Dim img As Image = TryCast(imagePictureEdit.EditValue, Image)
+            Dim ownsImg As Boolean = img Is Nothing
             If img Is Nothing Then
                 Dim area As New Rectangle(0, 0, signatureWidth, signatureHeight)
-                img = New Bitmap(area.Width, area.Height, CreateGraphics())
-                Dim gr As Graphics = Graphics.FromImage(img)
-                gr.FillRectangle(Brushes.White, area)
-                Dim format As StringFormat = New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
-                gr.DrawString("Signed by " & cert.Subject, New Font("Buxton Sketch", 12.0F, FontStyle.Bold), Brushes.IndianRed, area, format)
+                Using cg As Graphics = CreateGraphics()
+                    img = New Bitmap(area.Width, area.Height, cg)
+                End Using
+                Using gr As Graphics = Graphics.FromImage(img)
+                    gr.FillRectangle(Brushes.White, area)
+                    Dim format As StringFormat = New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+                    Using fnt As New Font("Buxton Sketch", 12.0F, FontStyle.Bold)
+                        gr.DrawString("Signed by " & cert.Subject, fnt, Brushes.IndianRed, area, format)
+                    End Using
+                End Using
             End If
             Using ms As MemoryStream = New MemoryStream()
                 img.Save(ms, Imaging.ImageFormat.Png)
@@ -55,6 +61,7 @@ Partial Public Class ucPDF_Signature
                 img.Save(ms, Imaging.ImageFormat.Png)
                 signatureImage = ms.ToArray
             End Using
+            If ownsImg Then img.Dispose()
             ' The signature appearance is always placed on page 1.
             Return New PdfSignature(cert, signatureImage, 1, signatureRect) With {
             .Location = teLocation.Text,
@@ -65,13 +72,14 @@ Partial Public Class ucPDF_Signature
     End Property
 
     Private Function SelectCertificates() As X509Certificate2Collection
-        Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
-        ' OpenExistingOnly opens the personal store without creating it.
-        store.Open(OpenFlags.OpenExistingOnly)
-        ' Only certificates valid at this moment pass. With validOnly True the chain must also
-        ' validate.
-        Dim validCertificates As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByTimeValid, DateTime.Now, True)
-        Return validCertificates.Find(X509FindType.FindByKeyUsage, X509KeyUsageFlags.DigitalSignature, True)
+        Using store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            ' OpenExistingOnly opens the personal store without creating it.
+            store.Open(OpenFlags.OpenExistingOnly)
+            ' Only certificates valid at this moment pass. With validOnly True the chain must also
+            ' validate.
+            Dim validCertificates As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByTimeValid, DateTime.Now, True)
+            Return validCertificates.Find(X509FindType.FindByKeyUsage, X509KeyUsageFlags.DigitalSignature, True)
+        End Using
     End Function
 
     ''' <summary>
@@ -103,13 +111,14 @@ Partial Public Class ucPDF_Signature
                     End If
                 Catch
                     Try
-                        Dim pwdForm As New F_PDF_Signature_Password(dlg.FileName)
-                        If pwdForm.ShowDialog() = DialogResult.OK Then
-                            ' Any failure here is reported as a wrong password, including a file
-                            ' that is not PKCS#12.
-                            Dim cert As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(dlg.FileName, pwdForm.Password)
-                            AddCertificate(cert)
-                        End If
+                        Using pwdForm As New F_PDF_Signature_Password(dlg.FileName)
+                            If pwdForm.ShowDialog() = DialogResult.OK Then
+                                ' Any failure here is reported as a wrong password, including a file
+                                ' that is not PKCS#12.
+                                Dim cert As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(dlg.FileName, pwdForm.Password)
+                                AddCertificate(cert)
+                            End If
+                        End Using
                     Catch
                         XtraMessageBox.Show("The password for the certificate is incorrect.", "Incorrect password", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
