@@ -132,7 +132,8 @@ Public Class ucSignature
             Return False
         End If
         ' A drawing whose GIF is under 500 bytes is treated as no signature.
-        If GetUnterschrift().Length < 500 Then
+        Dim unterschrift As Byte() = GetUnterschrift()
+        If unterschrift Is Nothing OrElse unterschrift.Length < 500 Then
             Return False
         End If
 
