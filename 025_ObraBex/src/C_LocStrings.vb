@@ -109,6 +109,7 @@ Public Class C_LocStrings
             Case "EN"
                 Return pStrValue(1)
             Case "FR"
+                If pStrValue(2) Is Nothing Then Return pStrValue(0)
                 Return pStrValue(2)
             ' Any language other than German, English or French falls back to German.
             Case Else
