@@ -143,7 +143,9 @@ Public Class GridHelp
             ' 120 they get 8.25 * 1.9 = 15.675 pt.
             fontSize = CSng(8.25 * (1 + (_ValueZoom - 100) / 100))
             Me.Font = New Font(Me.Font.Name, fontSize)
-            gvHelp.Appearance.Row.Font = New Font(gvHelp.Appearance.Row.Font.Name, CSng(8.25 * (1 + 4.5 * (_ValueZoom - 100) / 100)))
+            Dim rowFontSize As Single = CSng(8.25 * (1 + 4.5 * (_ValueZoom - 100) / 100))
+            If rowFontSize <= 0 Then rowFontSize = fontSize
+            gvHelp.Appearance.Row.Font = New Font(gvHelp.Appearance.Row.Font.Name, rowFontSize)
             gvHelp.Appearance.HeaderPanel.Font = gvHelp.Appearance.Row.Font
 
             bOK.Font = Me.Font
@@ -280,6 +282,7 @@ Public Class GridHelp
         Dim s() As String
         s = Split(_ValueID, ",")
         Dim index As Integer
+        Dim focusIndex As Integer
         Dim bolSelection As Boolean = False
         Dim bolSelectionFirst As Boolean = False
         Dim i As Integer
@@ -299,13 +302,14 @@ Public Class GridHelp
                 End If
 
                 Me.gvHelp.SelectRow(index)
+                focusIndex = index
                 bolSelection = True
             End If
         Next
 
         If bolSelection Then
-            Me.gvHelp.FocusedRowHandle = index
-            Me.gvHelp.MakeRowVisible(index, False)
+            Me.gvHelp.FocusedRowHandle = focusIndex
+            Me.gvHelp.MakeRowVisible(focusIndex, False)
         End If
         gvHelp.OptionsSelection.EnableAppearanceFocusedCell = False
 
