@@ -95,8 +95,9 @@ Public Class MidetorControlBase
         MyBase.OnParentChanged(e)
         ' The size is applied once, when the control first gets a parent. Because the flag is
         ' still False here, Custom does not change the width. Setting the flag afterwards
-        ' makes OnLoad skip capturing the width.
+        ' makes OnLoad skip capturing the width, so it is captured here instead.
         If Not _isInitialized Then
+            _originalWidth = Width
             UpdateControlSize()
             _isInitialized = True
         End If
