@@ -599,7 +599,7 @@ Partial Public Class MidetorDateEdit
         Dim isValid As Boolean = True
 
         ' A value equal to Properties.MinValue is replaced with today's date before parsing.
-        If teValue.EditValue = teValue.Properties.MinValue Then
+        If teValue.EditValue IsNot Nothing AndAlso teValue.EditValue = teValue.Properties.MinValue Then
             teValue.EditValue = Date.Today
         End If
 
