@@ -385,7 +385,7 @@ Partial Public Class MidetorNumberEdit
         Set(ByVal value As String)
             teValue.Text = value
             Valid(False)
-            teValue.ToolTip = If(teValue.CalcBestSize.Width > teValue.Width, Me.Text, "")
+            teValue.ToolTip = If(teValue.CalcBestSize.Width > teValue.Width, teValue.Text, "")
         End Set
         Get
             ' The group separator is found by formatting 1000 in the current culture, e.g. "1.000"
@@ -659,7 +659,7 @@ Partial Public Class MidetorNumberEdit
             teValue.Tag = teValue.Text
         Else
             If teValue.Tag <> teValue.Text Then
-                Dim fehler As ValueEventArgs = New ValueEventArgs(CStr(teValue.OldEditValue))
+                Dim fehler As ValueEventArgs = New ValueEventArgs(CStr(teValue.Tag))
                 fehler.Cancel = False
                 If ValueChangingEvent IsNot Nothing Then
                     RaiseEvent ValueChanging(fehler)
