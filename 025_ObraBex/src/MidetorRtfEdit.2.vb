@@ -105,8 +105,8 @@ Partial Public Class MidetorRtfEdit
             CType(meValue.ContextMenuStrip, ToolStrip).Items(2).Enabled = Not Empty And Not _ValueLock
         End If
 
-        ' Help is not counted here, so a disabled control whose only extra is help shows no menu.
-        If _ValueEnabled = False And (IsNothing(_FormToolTip) AndAlso IsNothing(_FormCustString)) Then e.Cancel = True
+        ' A disabled control shows the menu only when it has tooltip, custom string or help.
+        If _ValueEnabled = False And (IsNothing(_FormToolTip) AndAlso IsNothing(_FormCustString) AndAlso IsNothing(_HelpSystem)) Then e.Cancel = True
     End Sub
 
     <ComponentModel.Category("MidetorControlLib")>
@@ -471,8 +471,8 @@ Partial Public Class MidetorRtfEdit
     End Sub
     Private Sub txtValue_KeyPress(sender As Object, e As KeyPressEventArgs) Handles meValue.KeyPress
 
-        ' Locked or disabled swallows every character, including Ctrl+C (3), which no later branch
-        ' un-handles.
+        ' Locked or disabled swallows every character. Ctrl+C (3) is let through again below
+        ' when the control is only locked.
         If _ValueLock Or _ValueEnabled = False Then e.Handled = True
 
         Select Case e.KeyChar
@@ -492,16 +492,18 @@ Partial Public Class MidetorRtfEdit
                     e.Handled = True
                     Exit Sub
                 End If
+                e.Handled = Not IsCorrect(e.KeyChar)
 
             Case ChrW(3)
+                If _ValueEnabled Then e.Handled = False
 
             Case Else
                 If _ValueLock Or _ValueEnabled = False Then
                     e.Handled = True
                     Exit Sub
                 End If
-                ' When editable, only ordinary characters are filtered. Enter (13), Ctrl+X (24)
-                ' and Ctrl+V (22) are caught by the branches above and never reach IsCorrect.
+                ' When editable, ordinary characters are filtered here and Ctrl+V (22) above.
+                ' Enter (13) and Ctrl+X (24) are caught above and never reach IsCorrect.
                 e.Handled = Not IsCorrect(e.KeyChar)
 
         End Select
