@@ -65,14 +65,14 @@ Friend Class WfpControls
                 If ucWfp.ValueEdit?.ToString() = "" Then
                     Dim drawBorderWidth As Single = 2
 
-                    ' The 2 px line is drawn 2 px above the bottom of the clip rectangle and
-                    ' spans only the clip width. A partial repaint therefore redraws the mark
-                    ' only over the invalidated strip. For example, a clip of 0..175 x 0..20
-                    ' draws from (0,18) to (175,18).
-                    Dim leftBottom As New Point(e.ClipRectangle.Left,
-                                                e.ClipRectangle.Bottom - drawBorderWidth)
-                    Dim rightBottom As New Point(e.ClipRectangle.Right,
-                                                 e.ClipRectangle.Bottom - drawBorderWidth)
+                    ' The 2 px line is drawn 2 px above the bottom of the editor's client
+                    ' rectangle and spans its full width. A partial repaint clips the drawing
+                    ' to the invalidated strip. For example, a client area of 0..175 x 0..30
+                    ' draws from (0,28) to (175,28).
+                    Dim leftBottom As New Point(ucWfp.Editor.ClientRectangle.Left,
+                                                ucWfp.Editor.ClientRectangle.Bottom - drawBorderWidth)
+                    Dim rightBottom As New Point(ucWfp.Editor.ClientRectangle.Right,
+                                                 ucWfp.Editor.ClientRectangle.Bottom - drawBorderWidth)
                     Using aPen As New Pen(colorRequired, drawBorderWidth)
                         e.Graphics.DrawLine(aPen, leftBottom, rightBottom)
                     End Using
