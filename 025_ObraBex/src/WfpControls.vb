@@ -151,12 +151,11 @@ Friend Class WfpControls
             If isRequired Then
 
                 Dim lineHeight As Single = 2 'px
-                ' The coordinates come from the clip rectangle, not the editor bounds, so the
-                ' line lies at the bottom of the area being repainted. With a clip bottom of
-                ' 20, the 2 px pen is centred on y = 18 and covers 17 to 19. The Single result
-                ' is narrowed to Integer for Point.
-                Dim point1 As New Point(e.ClipRectangle.Left, e.ClipRectangle.Bottom - lineHeight) ' vertical | - |
-                Dim point2 As New Point(e.ClipRectangle.Right, e.ClipRectangle.Bottom - lineHeight) ' vertical | - |
+                ' The coordinates come from the editor's client area, so the line lies at the
+                ' bottom of the editor. With a client bottom of 20, the 2 px pen is centred on
+                ' y = 18 and covers 17 to 19. The Single result is narrowed to Integer for Point.
+                Dim point1 As New Point(ucWfp.Editor.ClientRectangle.Left, ucWfp.Editor.ClientRectangle.Bottom - lineHeight) ' vertical | - |
+                Dim point2 As New Point(ucWfp.Editor.ClientRectangle.Right, ucWfp.Editor.ClientRectangle.Bottom - lineHeight) ' vertical | - |
 
                 Using pen As New Pen(colorRequired, lineHeight)
                     e.Graphics.DrawLine(pen, point1, point2) ' OnPaint(e) draws also the entry. Prevent entry-focus-makup & bottom line
