@@ -18,6 +18,7 @@ Partial Public Class WfpHelpEdit
     Private bolPressCtrl As Boolean
     Private _bolPressTab As Boolean = False
     Private _ValueCancel As Boolean
+    Private _settingValue As Boolean
     Private _valueDataTableSQL As String = ""
     Private _dt As DataTable
     Private _bolEnter As Boolean = False
@@ -316,7 +317,7 @@ Partial Public Class WfpHelpEdit
             Return lcCaption.ToolTip
         End Get
         Set(ByVal value As String)
-            lcCaption.ToolTip = MyBase.Text
+            lcCaption.ToolTip = value
         End Set
     End Property
 
@@ -430,7 +431,9 @@ Partial Public Class WfpHelpEdit
             ' Compared before assigning, so ValueEditChanged fires only on a real change. An empty
             ' value also clears the ID and long text.
             Dim changeEvent As Boolean = teValue.Text <> value
+            _settingValue = True
             teValue.Text = value
+            _settingValue = False
             If value = "" Then
                 ValueID = ""
                 ValueLong = ""
@@ -716,7 +719,7 @@ Partial Public Class WfpHelpEdit
                 End If
             Else
                 e.Cancel = True
-                Dim pt As Point = Location
+                Dim pt As Point = Point.Empty
                 Dim c As Object = Me
                 Do Until IsNothing(c.Parent)
                     pt += CType(CType(c.location, Point), Size)
@@ -743,6 +746,7 @@ Partial Public Class WfpHelpEdit
         ' branch changes them. It is used to detect a change further down and to restore the field
         ' when the change is cancelled.
         Dim e As New ucHelp.ValueEventArgs(ValueID, CStr(teValue.OldEditValue), lcValueLong.Text)
+        Dim origValueID As String = ValueID
         Select Case Action
             Case "FILLBYID"
                 bRet = True
@@ -750,7 +754,7 @@ Partial Public Class WfpHelpEdit
                 ' Exactly one matching row fills the short and long text. No match or several
                 ' matches clear ValueID and leave the text untouched.
                 If dt.Rows.Count > 0 And ValueID <> "" Then
-                    Dim drs As DataRow() = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, ValueID))
+                    Dim drs As DataRow() = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, If(dt.Columns(0).DataType.Name = "String", "'" & ValueID & "'", ValueID)))
                     If drs.Length = 1 Then
                         Value = drs(0)(1)
                         If dt.Columns.Count > 2 Then
@@ -823,13 +827,15 @@ Partial Public Class WfpHelpEdit
                     Dim dt As DataTable = Checkdt()
                     If dt.Rows.Count > 0 Then
                         Dim drs As DataRow() = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, ValueID))
-                        Value = drs(0)(1).ToString
-                        If dt.Columns.Count > 2 Then
-                            ValueLong = drs(0)(2).ToString
-                        Else
-                            ValueLong = ""
+                        If drs.Length > 0 Then
+                            Value = drs(0)(1).ToString
+                            If dt.Columns.Count > 2 Then
+                                ValueLong = drs(0)(2).ToString
+                            Else
+                                ValueLong = ""
+                            End If
+                            bRet = True
                         End If
-                        bRet = True
                     End If
                     dt = Nothing
                 End If
@@ -866,7 +872,7 @@ Partial Public Class WfpHelpEdit
                                     End Select
                                 Next
 
-                                If myExists Then
+                                If myExists AndAlso (dt.Columns(1).DataType.Name = "String" OrElse Not Value.Contains(" ")) Then
                                     Dim drs As DataRow() = dt.Select(String.Format("[{0}] = {1}", dt.Columns(1).ColumnName, IIf(dt.Columns(1).DataType.Name = "String", "'" & Value & "'", Value)))
                                     bRet = drs.Length <> 0 AndAlso drs(0)(1).ToString = teValue.Text
                                     If bRet Then
@@ -959,14 +965,14 @@ Partial Public Class WfpHelpEdit
             e.Cancel = False
             RaiseEvent ValueChanging(e)
             If e.Cancel Then
-                ValueID = e.oldValueID
+                ValueID = origValueID
                 Value = e.oldValue
                 ValueLong = e.oldValueLong
             Else
                 RaiseEvent ValueChanged()
                 bRet = Not _ValueCancel
                 If Not bRet Then
-                    ValueID = e.oldValueID
+                    ValueID = origValueID
                     ValueLong = e.oldValueLong
                 End If
             End If
@@ -1172,7 +1178,7 @@ Partial Public Class WfpHelpEdit
     End Sub
 
     Private Sub txtValue_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles teValue.EditValueChanged
-        RaiseEvent ValueEditChanged()
+        If Not _settingValue Then RaiseEvent ValueEditChanged()
     End Sub
 #End Region
     Private Sub lbHeader_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lcCaption.Click
