@@ -462,6 +462,8 @@ Partial Public Class ucCheckbox
         ' Copy the source image into the destination bitmap.
 
         gr_dest.DrawImage(bm_source, 0, 0, bm_dest.Width - 4, bm_dest.Height - 4)
+        gr_dest.Dispose()
+        bm_source.Dispose()
 
         Return bm_dest
 
