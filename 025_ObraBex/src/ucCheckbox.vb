@@ -323,6 +323,8 @@ Public Class ucCheckbox
         ' The image is drawn 4 px smaller than the new bitmap, leaving an empty strip on the right
         ' and bottom.
         grTemp.DrawImage(pic_orig, 0, 0, pic_thumb.Width - 4, pic_thumb.Height - 4)
+        grTemp.Dispose()
+        pic_orig.Dispose()
         Return pic_thumb
     End Function
 
@@ -444,6 +446,7 @@ Public Class ucCheckbox
 
         AddHandler cm.Opening, AddressOf ContextMenuOpening
         AddHandler cm.ItemClicked, AddressOf ClickHandler
+        AddHandler Me.Disposed, Sub() cm.Dispose()
         ' The same menu instance is shared by the caption and the box, so ContextMenuOpening can
         ' reach it through lbHeader.
         Me.lbHeader.ContextMenuStrip = cm
@@ -463,7 +466,7 @@ Public Class ucCheckbox
             Case "CUST_STRING"
                 _FormCustString.Invoke(Me, ucControls.GetParentFormName(Me))
             Case "HELP"
-                _HelpSystem.Invoke(Me, ValueCaption)
+                _HelpSystem?.Invoke(Me, ValueCaption)
         End Select
     End Sub
     Sub ContextMenuOpening(ByVal sender As Object, ByVal e As CancelEventArgs)
