@@ -45,6 +45,8 @@ Partial Public Class ucDate
 
     Private font_Regular, font_Bold, font_Bold_underline, font_Underline As Font
 
+    Private _contextMenu As ContextMenuStrip
+
     ''' <summary>
     ''' TOOLTIP and CUST_STRING menu entries are shown only after their delegate has been set.
     ''' </summary>
@@ -436,12 +438,16 @@ Partial Public Class ucDate
             ' Numeric-pad plus and minus step the date by one day and drop the time: 31.12.2024
             ' plus one gives 01.01.2025. An empty field is left as it is.
             Case Keys.Add
-                If Not IsNothing(Me.txtValue.EditValue) Then
+                If _ValueLock Or Not _ValueEnabled Then
+                    e.Handled = True
+                ElseIf Not IsNothing(Me.txtValue.EditValue) Then
                     Me.txtValue.EditValue = DateSerial(Me.txtValue.EditValue.year, Me.txtValue.EditValue.Month, Me.txtValue.EditValue.Day).AddDays(1)
                     e.Handled = True
                 End If
             Case Keys.Subtract
-                If Not IsNothing(Me.txtValue.EditValue) Then
+                If _ValueLock Or Not _ValueEnabled Then
+                    e.Handled = True
+                ElseIf Not IsNothing(Me.txtValue.EditValue) Then
                     Me.txtValue.EditValue = DateSerial(Me.txtValue.EditValue.year, Me.txtValue.EditValue.Month, Me.txtValue.EditValue.Day).AddDays(-1)
                     e.Handled = True
                 End If
@@ -679,6 +685,8 @@ Partial Public Class ucDate
         font_Bold?.Dispose()
         font_Bold_underline?.Dispose()
         font_Underline?.Dispose()
+
+        _contextMenu?.Dispose()
     End Sub
 
 
@@ -688,6 +696,7 @@ Partial Public Class ucDate
     ''' </summary>
     Public Sub ExtendWithContextMenu()
         Dim contextMenu As New ContextMenuStrip
+        _contextMenu = contextMenu
         contextMenu.Items.Add(New ToolStripMenuItem With {
                 .Text = C_LocStrings.GetString("CUT"),
                 .Name = "CUT"})
@@ -738,7 +747,7 @@ Partial Public Class ucDate
             Case "CUST_STRING"
                 _FormCustString.Invoke(Me, ucControls.GetParentFormName(Me))
             Case "HELP"
-                _HelpSystem.Invoke(Me, Me.ValueCaption)
+                _HelpSystem?.Invoke(Me, Me.ValueCaption)
         End Select
     End Sub
 
