@@ -193,13 +193,15 @@ Public Class ucGridHelp
         End If
         Dim values() As String = Split(_ValueID, ",")
         Dim hs As Integer
+        Dim found As Integer
         Dim FocusRow As Boolean = False
         Dim ClearFocus As Boolean = False
         For x = 0 To UBound(values)
             ' Each ID is matched against the hidden column 0 by display text; Integer.MinValue is
             ' the invalid row handle returned when nothing matches.
-            hs = gvHelp.LocateByDisplayText(0, gvHelp.Columns(0), values(x))
-            If hs <> Integer.MinValue Then
+            found = gvHelp.LocateByDisplayText(0, gvHelp.Columns(0), values(x))
+            If found <> Integer.MinValue Then
+                hs = found
                 ' The earlier selection is cleared once, and only if at least one ID is found;
                 ' with no match it stays as it was.
                 If Not ClearFocus Then
@@ -353,7 +355,8 @@ Public Class ucGridHelp
         lciFindMode.Text = C_LocStrings.GetString("FindMode", lciFindMode.Text)
     End Sub
     Public Sub InitData(ByVal findFilterColumns As List(Of ImageComboBoxItem))
-        ' Items are appended, so each call adds to those from earlier calls.
+        ' Items from earlier calls are replaced by the given list.
+        cbFindFilterColumns.Properties.Items.Clear()
         cbFindFilterColumns.Properties.Items.AddRange(findFilterColumns)
         updateValues = True
         icbFindPanelBehavior.EditValue = gvHelp.OptionsFind.Behavior
