@@ -693,7 +693,7 @@ Partial Public Class ucHelp
                 If dt.Rows.Count > 0 And ValueID <> "" Then
                     ' Exactly one hit fills text and long text. Zero or several hits clear the ID
                     ' and leave the text unchanged.
-                    Dim dr() As DataRow = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, ValueID))
+                    Dim dr() As DataRow = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, IIf(dt.Columns(0).DataType.Name = "String", "'" & ValueID & "'", ValueID)))
                     If dr.Length = 1 Then
                         Value = CStr(dr(0)(1))
                         If dt.Columns.Count > 2 Then
@@ -765,13 +765,15 @@ Partial Public Class ucHelp
                 Dim dt As DataTable = Checkdt()
                 If dt.Rows.Count > 0 Then
                     Dim dr() As DataRow = dt.Select(String.Format("{0} = {1}", dt.Columns(0).ColumnName, ValueID))
-                    Value = dr(0)(1).ToString
-                    If _ValueLongVisible = True And dt.Columns.Count > 2 Then
-                        ValueLong = dr(0)(2).ToString
-                    Else
-                        ValueLong = ""
+                    If dr.Length > 0 Then
+                        Value = dr(0)(1).ToString
+                        If _ValueLongVisible = True And dt.Columns.Count > 2 Then
+                            ValueLong = dr(0)(2).ToString
+                        Else
+                            ValueLong = ""
+                        End If
+                        ok = True
                     End If
-                    ok = True
                 End If
                 dt = Nothing
             Case "SHORT", ""
@@ -987,9 +989,15 @@ Partial Public Class ucHelp
                     If CType(txtValue.Parent, ucHelp).ValueChangingEvent IsNot Nothing Then
                         RaiseEvent ValueChanging(ea)
                     End If
+                    If ea.Cancel Then
+                        ValueID = ea.oldValueID
+                        Value = ea.oldValue
+                        ValueLong = ea.oldValueLong
+                        changeok = False
+                    End If
                     ' DoEvents lets queued work from the handler run before a ValueCancel() call
                     ' is read.
-                    If CType(txtValue.Parent, ucHelp).ValueChangedEvent IsNot Nothing Then
+                    If changeok AndAlso CType(txtValue.Parent, ucHelp).ValueChangedEvent IsNot Nothing Then
                         _ValueCancel = False
                         RaiseEvent ValueChanged()
                         Application.DoEvents()
@@ -1180,7 +1188,7 @@ Partial Public Class ucHelp
             End If
         Else
             e.Cancel = True
-            Dim p As Point = MyClass.Location
+            Dim p As Point = Point.Empty
             Dim c As Object = Me
             While Not IsNothing(c.Parent)
                 p = p + CType(c.location, Point)
@@ -1278,7 +1286,7 @@ Partial Public Class ucHelp
             Case "CUST_STRING"
                 _FormCustString.Invoke(Me, ucControls.GetParentFormName(Me))
             Case "HELP"
-                _HelpSystem.Invoke(Me, ValueCaption)
+                _HelpSystem?.Invoke(Me, ValueCaption)
         End Select
     End Sub
 

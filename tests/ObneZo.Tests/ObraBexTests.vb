@@ -97,4 +97,30 @@ Public Class ObraBexTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HelpFields_FillById_FindTheRowOfATextId()
+        Dim dt As New DataTable()
+        dt.Columns.Add("NUMMER", GetType(String))
+        dt.Columns.Add("KURZ", GetType(String))
+        dt.Columns.Add("LANG", GetType(String))
+        dt.Rows.Add("FI", "Fi", "Fichte")
+        dt.Rows.Add("BU", "Bu", "Buche")
+        Using uc As New ucHelp()
+            uc.valueDataTableSQL = "SELECT NUMMER, KURZ, LANG FROM HOLZART"
+            uc.valueDataTable = dt
+            uc.ValueFillByID("BU")
+            Assert.Equal("BU", uc.ValueID)
+            Assert.Equal("Bu", uc.Value)
+            Assert.Equal("Buche", uc.ValueLong)
+        End Using
+        Using we As New WfpHelpEdit()
+            we.ValueDataTableSQL = "SELECT NUMMER, KURZ, LANG FROM HOLZART"
+            we.ValueDataTable = dt
+            we.ValueFillByID("FI")
+            Assert.Equal("FI", we.ValueID)
+            Assert.Equal("Fi", we.Value)
+            Assert.Equal("Fichte", we.ValueLong)
+        End Using
+    End Sub
+
 End Class
