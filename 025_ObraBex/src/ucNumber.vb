@@ -282,7 +282,7 @@ Partial Public Class ucNumber
             ' A value comes back only when the decimal's string form parses as Integer. 12.5 gives
             ' Nothing, and so does anything outside the Integer range.
             If ValueEdit.HasValue Then
-                If Integer.TryParse(ValueEdit.ToString, num) Then
+                If ValueEdit.Value = Decimal.Truncate(ValueEdit.Value) AndAlso Integer.TryParse(Decimal.Truncate(ValueEdit.Value).ToString, num) Then
                     Return num
                 End If
             End If
@@ -801,7 +801,8 @@ Partial Public Class ucNumber
 #End Region
 #Region "Dispose"
     Private Sub ucNumber_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        ' Only the fonts created by this control are released here.
+        ' The fonts and the context menu strip created by this control are released here.
+        _cm?.Dispose()
         font_Value?.Dispose()
         font_Regular?.Dispose()
         font_Bold?.Dispose()
@@ -811,6 +812,8 @@ Partial Public Class ucNumber
 #End Region
 
 #Region "ContextMenuStrip"
+    Private _cm As ContextMenuStrip
+
     Public Sub ExtendWithContextMenu()
 
         Dim cm As New ContextMenuStrip
@@ -828,6 +831,9 @@ Partial Public Class ucNumber
         If strProduct = "ObneZoNRW" Then
             cm.RenderMode = ToolStripRenderMode.System
         End If
+
+        _cm?.Dispose()
+        _cm = cm
 
         'Always remember that clicks are handled by an eventhandler and we only need one to rule them all
         AddHandler cm.Opening, New CancelEventHandler(AddressOf ContextMenuOpening)
@@ -873,6 +879,7 @@ Partial Public Class ucNumber
             ' matching ClickHandler branches from invoking Nothing.
             lbHeader.ContextMenuStrip.Items("TOOLTIP").Visible = Not IsNothing(_FormToolTip)
             lbHeader.ContextMenuStrip.Items("CUST_STRING").Visible = Not IsNothing(_FormCustString)
+            lbHeader.ContextMenuStrip.Items("HELP").Visible = Not IsNothing(_HelpSystem)
             ' The header menu opens only when at least one delegate is set.
             If IsNothing(_FormToolTip) AndAlso IsNothing(_FormCustString) Then
                 e.Cancel = True
@@ -883,6 +890,7 @@ Partial Public Class ucNumber
             txtValue.ContextMenuStrip.Items(2).Visible = _ValueEnabled
             txtValue.ContextMenuStrip.Items("TOOLTIP").Visible = Not IsNothing(_FormToolTip)
             txtValue.ContextMenuStrip.Items("CUST_STRING").Visible = Not IsNothing(_FormCustString)
+            txtValue.ContextMenuStrip.Items("HELP").Visible = Not IsNothing(_HelpSystem)
             If _ValueEnabled Then
                 Dim selectedTextEmpty As Boolean = String.IsNullOrEmpty(txtValue.SelectedText)
                 txtValue.ContextMenuStrip.Items(0).Enabled = Not selectedTextEmpty And _ValueLock = False
