@@ -477,7 +477,7 @@ Public Class ucPathChooser
 
 
     Private Sub txtValue_EditValueChanged(sender As Object, e As EventArgs) Handles txtValue.EditValueChanged
-
+        Call SetSizeValue()
     End Sub
 
     Private Sub lbHeader_Click(sender As Object, e As EventArgs) Handles lbHeader.Click
@@ -533,7 +533,7 @@ Public Class ucPathChooser
                 _FormCustString.Invoke(Me, If((Not IsNothing(CType(Me.Parent.GetContainerControl, Object).parent)) AndAlso (CType(Me.Parent.GetContainerControl, Object).parent.GetType.Name = "WidgetContainer"), CType(Me.Parent.GetContainerControl, Object).name, Me.ParentForm.Name))
             Case "HELP"
                 ' The caption text is the key handed to the help delegate.
-                _HelpSystem.Invoke(Me, Me.ValueCaption)
+                If Not IsNothing(_HelpSystem) Then _HelpSystem.Invoke(Me, Me.ValueCaption)
         End Select
     End Sub
 
