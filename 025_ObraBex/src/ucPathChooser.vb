@@ -458,7 +458,8 @@ Public Class ucPathChooser
         e.ErrorText = ""
     End Sub
     Private Sub txtValue_EditValueChanged(sender As Object, e As EventArgs) Handles txtValue.EditValueChanged
-        ' dummy funktionlabel für neue funktionalitäten
+        ' The caption style follows the text, so a required field loses its bold caption once filled.
+        SetSizeValue()
     End Sub
     Private Sub lbHeader_Click(sender As Object, e As EventArgs) Handles lbHeader.Click
         PressCtrl()
@@ -529,7 +530,7 @@ Public Class ucPathChooser
                 _FormCustString.Invoke(Me, If(Not IsNothing(CObj(Me.Parent.GetContainerControl).parent) AndAlso CObj(Me.Parent.GetContainerControl).parent.GetType.Name = "WidgetContainer", CObj(Me.Parent.GetContainerControl).name, Me.ParentForm.Name))
 
             Case "HELP"
-                _HelpSystem.Invoke(Me, Me.ValueCaption)
+                _HelpSystem?.Invoke(Me, Me.ValueCaption)
 
         End Select
     End Sub
