@@ -224,6 +224,7 @@ Partial Public Class ucRTF
         CType(txtValue.ContextMenuStrip, ContextMenuStrip).Items(2).Visible = _ValueEnabled
         CType(txtValue.ContextMenuStrip, ContextMenuStrip).Items("TOOLTIP").Visible = Not IsNothing(_FormToolTip)
         CType(txtValue.ContextMenuStrip, ContextMenuStrip).Items("CUST_STRING").Visible = Not IsNothing(_FormCustString)
+        CType(txtValue.ContextMenuStrip, ContextMenuStrip).Items("HELP").Visible = Not IsNothing(_HelpSystem)
         If _ValueEnabled Then
             ' True when nothing is selected.
             Dim isTextSelected As Boolean = (String.IsNullOrEmpty(txtValue.SelectedText))
@@ -420,6 +421,8 @@ Partial Public Class ucRTF
     Private Sub SetSizeValue()
         txtValue.Font = ucControls.GetOrUpdateFont(font_Value, txtValue.Font.Name, 8.25F, FontStyle.Regular)
         If font_Regular Is Nothing OrElse font_Regular.Size <> font_Value.Size Then
+            If Not font_Regular Is Nothing Then font_Regular.Dispose()
+            If Not font_Bold Is Nothing Then font_Bold.Dispose()
             font_Regular = New Font(font_Value.Name, font_Value.Size, FontStyle.Regular)
             font_Bold = New Font(font_Value.Name, font_Value.Size, FontStyle.Bold)
         End If
@@ -446,7 +449,7 @@ Partial Public Class ucRTF
         Else
             Select Case Application.ProductName
                 Case "WfpGALBEVIK", "WinforstProGALBEVIK"
-                    gcValue.AppearanceCaption.ForeColor = Color.FromArgb(0, 0, 0, 0)
+                    gcValue.AppearanceCaption.ForeColor = Color.Empty
                 Case Else
                     gcValue.AppearanceCaption.Font = font_Regular
             End Select
