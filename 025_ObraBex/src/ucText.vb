@@ -134,7 +134,7 @@ Partial Public Class ucText
             Case "TOOLTIP"
                 _FormToolTip.Invoke(Me, GetParentFormName(Me))
             Case "HELP"
-                _HelpSystem.Invoke(Me, ValueCaption)
+                _HelpSystem?.Invoke(Me, ValueCaption)
             Case "CUST_STRING"
                 _FormCustString.Invoke(Me, GetParentFormName(Me))
             Case Else
@@ -161,7 +161,7 @@ Partial Public Class ucText
             If _ValueEnabled Then
                 Dim toEmptyText As Boolean = String.IsNullOrEmpty(txtValue.SelectedText)
                 DirectCast(txtValue.ContextMenuStrip, ToolStrip).Items(0).Enabled = Not toEmptyText And Not _ValueLock
-                DirectCast(txtValue.ContextMenuStrip, ToolStrip).Items(1).Enabled = Not toEmptyText
+                DirectCast(txtValue.ContextMenuStrip, ToolStrip).Items(1).Enabled = Not String.IsNullOrEmpty(txtValue.Text)
                 ' Clipboard.GetText returns an empty string when the clipboard holds no text,
                 ' which disables Paste.
                 Dim toEmptyClipboard As Boolean = String.IsNullOrEmpty(Clipboard.GetText())
