@@ -56,7 +56,7 @@ Public Class C_LocRep
                 & arrunChecked(10 * i + 6) & "," & arrunChecked(10 * i + 7) & "," & arrunChecked(10 * i + 8) & "," _
                 & arrunChecked(10 * i + 9)
             ' Each call sends one batch of ten ids, separated by commas.
-            Tab = DALReport.C_Data.Table("wfp_LOAD_COL_STRING_SEL", {DALReport.C_Data.ParBindNVarCh("LANGUAGE", 3, C_RepSharedData.Language),
+            Tab = DALReport.C_Data.Table("wfp_LOAD_COL_STRING_SEL", {DALReport.C_Data.ParBindNVarCh("LANGUAGE", 3, If(pLanguage = "", C_RepSharedData.Language, pLanguage)),
                                          DALReport.C_Data.ParBindInt32("TYP", pTypString),
                                          DALReport.C_Data.ParBindNVarCh("ID_STRINGS", 3000, t)})
             For ia = 0 To Tab.Rows.Count - 1
