@@ -72,9 +72,13 @@ Public Class C_Rep
         Dim sSAVE_ID_USER As Integer = C_RepSharedData.ID_USER, sSAVE_ID_ACL As Integer = C_RepSharedData.ID_ACL
         C_RepSharedData.ID_USER = If(pIDUser > 0, pIDUser, C_RepSharedData.ID_USER)
         C_RepSharedData.ID_ACL = If(pIDAcl > 0, pIDAcl, C_RepSharedData.ID_ACL)
-        Dim v_Rep As XtraReport = GetReportByTemplate(pPathReportTemplate, pID)
-        C_RepSharedData.ID_USER = If(sSAVE_ID_USER > 0, sSAVE_ID_USER, C_RepSharedData.ID_USER)
-        C_RepSharedData.ID_ACL = If(sSAVE_ID_ACL > 0, sSAVE_ID_ACL, C_RepSharedData.ID_ACL)
+        Dim v_Rep As XtraReport = Nothing
+        Try
+            v_Rep = GetReportByTemplate(pPathReportTemplate, pID)
+        Finally
+            C_RepSharedData.ID_USER = sSAVE_ID_USER
+            C_RepSharedData.ID_ACL = sSAVE_ID_ACL
+        End Try
         Return v_Rep
     End Function
 
