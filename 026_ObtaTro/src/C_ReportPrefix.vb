@@ -45,7 +45,7 @@ Public Class C_ReportPrefix
         Dim mListResult As New List(Of String)
         mListResult.AddRange({repPrefix_Vertag, repPrefix_VertagCust, repPrefix_Auftrag, repPrefix_Angebot, repPrefix_Rech, repPrefix_RechCust,
                               repPrefix_RechLieferschein, repPrefix_Hab, repPrefix_HabCust, repPrefix_BMKunde, repPrefix_BMKundeCust, repPrefix_BMSpediteur, repPrefix_BMSpediteurCust,
-                              repPrefix_WPV01, repPrefix_ADR01, repPrefix_ADR02, repPrefix_ADRCust, repPrefix_Users, repPrefix_StehAufnahme, repPrefix_StehDM, repPrefix_StehSTKL, repPrefix_CustNode, repPrefix_CustAddOn, repPrefix_LogistikTransport, repPrefix_LogistikLieferschein, repPrefix_LogistikBereitstellung, repPrefix_LogistikAnlieferung, repPrefix_LogistikAnnahmeschein,
+                              repPrefix_WPV01, repPrefix_ADR01, repPrefix_ADR02, repPrefix_ADRCust, repPrefix_Users, repPrefix_StehAufnahme, repPrefix_StehDM, repPrefix_StehSTKL, repPrefix_CustNode, repPrefix_CustAddOn, repPrefix_LogistikTransport, repPrefix_LogistikLieferschein, repPrefix_LogistikBereitstellung, repPrefix_LogistikAnnahmeschein, repPrefix_LogistikAnlieferung,
                               repPrefix_FoerderLeistung,
                               repPrefix_FoerderTatigkeit,
                              repPrefix_LohnArbeiterAll,
