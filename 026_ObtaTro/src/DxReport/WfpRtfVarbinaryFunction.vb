@@ -15,20 +15,22 @@ Namespace DxReport
             If value Is Nothing Then Return Nothing
             If IsDBNull(value) Then Return Nothing
             If Not TypeOf value Is Byte() Then Return value
-            Dim doc As RichEditDocumentServer = New RichEditDocumentServer With {
+            Using doc As RichEditDocumentServer = New RichEditDocumentServer With {
                         .Text = value.ToString
                     }
-            If Not Convert.IsDBNull(value) Then
-                Dim astrm = New IO.MemoryStream(CType(value, Byte()))
-                ' The format is fixed to Rtf rather than detected, so the stored bytes must hold
-                ' RTF.
-                doc.Document.LoadDocument(astrm, DocumentFormat.Rtf)
-                ' The result is the RTF the document server writes, which need not match the
-                ' stored bytes byte for byte.
-                Return doc.RtfText
-            Else
-                Return value
-            End If
+                If Not Convert.IsDBNull(value) Then
+                    Using astrm = New IO.MemoryStream(CType(value, Byte()))
+                        ' The format is fixed to Rtf rather than detected, so the stored bytes must hold
+                        ' RTF.
+                        doc.Document.LoadDocument(astrm, DocumentFormat.Rtf)
+                        ' The result is the RTF the document server writes, which need not match the
+                        ' stored bytes byte for byte.
+                        Return doc.RtfText
+                    End Using
+                Else
+                    Return value
+                End If
+            End Using
 
         End Function
 
