@@ -460,7 +460,7 @@ Partial Class R_AdrDemo
         Me.xrlTelefon.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
         Me.xrlTelefon.BorderColor = System.Drawing.Color.White
         Me.xrlTelefon.Borders = DevExpress.XtraPrinting.BorderSide.Bottom
-        Me.xrlTelefon.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[TELEFAX]")})
+        Me.xrlTelefon.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[TELEFON]")})
         Me.xrlTelefon.Font = New DevExpress.Drawing.DXFont("Tahoma", 8.25!)
         Me.xrlTelefon.ForeColor = System.Drawing.SystemColors.WindowText
         Me.xrlTelefon.LocationFloat = New DevExpress.Utils.PointFloat(424.8959!, 99.99997!)
