@@ -28,10 +28,10 @@ Public Class R_AdrDemo
 
     Public Sub SetParameters(Adr_IDs As String)
 
-        Me.pID_ADRs.Value = Adr_IDs
-        Me.pID_ACL.Value = C_RepSharedData.ID_ACL
-        Me.pID_USERS.Value = C_RepSharedData.ID_USER
-        Me.pID_KLEINKUNDE_VERM.Value = 0
+        Me.Parameters("pID_ADRs").Value = Adr_IDs
+        Me.Parameters("pID_ACL").Value = C_RepSharedData.ID_ACL
+        Me.Parameters("pID_USERS").Value = C_RepSharedData.ID_USER
+        Me.Parameters("pID_KLEINKUNDE_VERM").Value = 0
     End Sub
 
     ' Report Connection
