@@ -118,13 +118,15 @@ Partial Public Class R_Angebot
         ' Columns are in the order ACL4 to ACL0, so walking backwards checks ACL0 first. The first
         ' level whose ID_ADR is not null becomes the tenant, because DBNull.ToString gives "". If
         ' every level is null, pID_AdrMandant keeps its earlier value.
-        For i As Integer = dt.Columns.Count - 1 To 0 Step -1
-            If dt.Rows(0)(i).ToString <> "" Then
-                ' Prefixing "0" keeps the value numeric, for example "123" becomes "0123".
-                Me.pID_AdrMandant.Value = "0" & dt.Rows(0)(i).ToString
-                Exit For
-            End If
-        Next
+        If dt.Rows.Count > 0 Then
+            For i As Integer = dt.Columns.Count - 1 To 0 Step -1
+                If dt.Rows(0)(i).ToString <> "" Then
+                    ' Prefixing "0" keeps the value numeric, for example "123" becomes "0123".
+                    Me.pID_AdrMandant.Value = "0" & dt.Rows(0)(i).ToString
+                    Exit For
+                End If
+            Next
+        End If
         dt = C_Data.Table("SELECT ANGEBOT_KOPF.ID_ADR_KU FROM ANGEBOT_KOPF WHERE ANGEBOT_KOPF.ID =0" & CInt(IDs))
         If dt.Rows.Count > 0 Then
             ' A null ID_ADR_KU turns into "0" here. If no row is found, pID_AdrKunde is left
