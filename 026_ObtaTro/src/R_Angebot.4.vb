@@ -202,6 +202,7 @@ Public Class R_Angebot
         Else
             gr.PageUnit = GraphicsUnit.Millimeter
         End If
+        gr.Dispose()
         Select Case tblMain.Name
             Case "XrTableHolzCaption", "XrTableHolz"
                 tableHolz_Width = tblMain.WidthF
@@ -310,10 +311,10 @@ Public Class R_Angebot
     ''' </summary>
     Private Function GetBestColumnWidth(ByVal tblMain As XRTable, ByVal tblCaption As XRTable, ByVal xrtr() As XRTableRow, ByVal FixCols As Integer) As Single()
         'Which column is the longest, and how many?
-        Dim widths(tblMain.Rows.Cast(Of XRTableRow).Where(Function(s) s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG").Max(Function(s) s.Cells.Count) - 1) As Single
+        Dim widths(tblMain.Rows.Cast(Of XRTableRow).Where(Function(s) s.Tag Is Nothing OrElse s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG").Max(Function(s) s.Cells.Count) - 1) As Single
         Dim rate As Integer
         Dim gr As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-        If ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter Then
+        If ReportUnit = DevExpress.XtraReports.UI.ReportUnit.HundredthsOfAnInch Then
             gr.PageUnit = GraphicsUnit.Inch
             rate = 100
         Else
@@ -327,6 +328,7 @@ Public Class R_Angebot
                 Dim cell As XRTableCell = tblCaption.Rows(0).Cells(j)
                 Dim caption_font As New Font(tblCaption.Font.Name, tblCaption.Font.Size, If(xrtr(0).Font.Bold = True, FontStyle.Bold, FontStyle.Regular))
                 Dim sze As SizeF = gr.MeasureString(cell.Text, caption_font)
+                caption_font.Dispose()
                 max = sze.Width * rate + tblCaption.Padding.Left + tblCaption.Padding.Right
                 If max > 0 Then
                     If widths(j) = 0 OrElse max > widths(j) Then widths(j) = max
@@ -344,6 +346,7 @@ Public Class R_Angebot
                     ' xrtr is offset by one from tblMain.Rows because xrtr(0) is the caption row.
                     Dim detail_font As New Font(tblMain.Font.Name, tblMain.Font.Size, If(xrtr(i + 1).Font.Bold = True, FontStyle.Bold, FontStyle.Regular))
                     Dim sze As SizeF = gr.MeasureString(cell.Text, detail_font)
+                    detail_font.Dispose()
                     max = sze.Width * rate + tblMain.Padding.Left + tblMain.Padding.Right
                     If max > 0 Then
                         If widths(j) = 0 OrElse max > widths(j) Then widths(j) = max
