@@ -1784,7 +1784,7 @@ Partial Public Class R_BmFrachter
         Me.XrTableCell125.Name = "XrTableCell125"
         Me.XrTableCell125.StylePriority.UseBorders = False
         Me.XrTableCell125.StylePriority.UseTextAlignment = False
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell125.Summary = XrSummary1
         Me.XrTableCell125.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopRight
         Me.XrTableCell125.Weight = 0.1119083543015024R
@@ -1797,7 +1797,7 @@ Partial Public Class R_BmFrachter
         Me.XrTableCell126.Name = "XrTableCell126"
         Me.XrTableCell126.StylePriority.UseBorders = False
         Me.XrTableCell126.StylePriority.UseTextAlignment = False
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell126.Summary = XrSummary2
         Me.XrTableCell126.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopRight
         Me.XrTableCell126.TextFormatString = "{0:#.00}"
