@@ -26,6 +26,11 @@ Partial Public Class R_BmFrachter
 		Me.ID_Kopf = pId
 		If pPathReportTemplate = "" = False AndAlso IO.File.Exists(pPathReportTemplate) = True Then
 			Me.LoadLayout(pPathReportTemplate)
+			Me.sdsReport = TryCast(Me.DataSource, DevExpress.DataAccess.Sql.SqlDataSource)
+			Me.pID_KOPF = If(Me.Parameters(Me.pID_KOPF.Name), Me.pID_KOPF)
+			Me.pID_AdrMandant = If(Me.Parameters(Me.pID_AdrMandant.Name), Me.pID_AdrMandant)
+			Me.pID_ACL = If(Me.Parameters(Me.pID_ACL.Name), Me.pID_ACL)
+			Me.pID_USERS = If(Me.Parameters(Me.pID_USERS.Name), Me.pID_USERS)
 			' The loaded layout brings its own data source settings, so the connection string is
 			' set again after loading.
 			SetConnStr()
