@@ -143,7 +143,7 @@ Partial Public Class R_BmKaufer
         dtt.Rows.Add(dtr)
 
 
-        C_ReportHelper.AddDatatableToReport(sdsReport, dtt, "ZUSTEXT_DATEN", "wfp_REP_BM_KOPF_SEL", "ID", "ID_KOPF")
+        C_ReportHelper.AddDatatableToReport(TryCast(Me.DataSource, SqlDataSource), dtt, "ZUSTEXT_DATEN", "wfp_REP_BM_KOPF_SEL", "ID", "ID_KOPF")
     End Sub
 
 End Class
