@@ -141,6 +141,7 @@ Public Class R_CustTvNode
 
         ' The header row prints once in the report header, and the data row repeats for every
         ' record.
+        If Me.Bands(BandKind.ReportHeader) Is Nothing Then Me.Bands.Add(New ReportHeaderBand())
         CType(Me.Bands(BandKind.ReportHeader), Band).Controls.Add(xrt)
         CType(Me.Bands(BandKind.Detail), Band).Controls.Add(xrHd)
     End Sub
