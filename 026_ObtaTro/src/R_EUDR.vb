@@ -32,9 +32,9 @@ Public Class R_EUDR
 
     Private Sub SetParameters(ByVal _ID_KOPF As Integer)
 
-        pID_KOPF.Value = _ID_KOPF
-        pID_ACL.Value = C_RepSharedData.ID_ACL
-        pID_USERS.Value = C_RepSharedData.ID_USER
+        Me.Parameters(pID_KOPF.Name).Value = _ID_KOPF
+        Me.Parameters(pID_ACL.Name).Value = C_RepSharedData.ID_ACL
+        Me.Parameters(pID_USERS.Name).Value = C_RepSharedData.ID_USER
 
 
     End Sub
