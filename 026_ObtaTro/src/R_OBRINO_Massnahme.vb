@@ -24,11 +24,11 @@ Public Class R_OBRINO_Massnahme
     End Sub
 
     Private Sub SetParameters(_ID_KOPF As Integer, _ID_Item As Integer, _Typ As String)
-        Me.pID_OBRINO_KOPF.Value = _ID_KOPF
-        Me.pID_ACL.Value = C_RepSharedData.ID_ACL
-        Me.pID_USERS.Value = C_RepSharedData.ID_USER
-        Me.pID_Item.Value = _ID_Item
-        Me.pTYP.Value = _Typ
+        Me.Parameters("pID_OBRINO_KOPF").Value = _ID_KOPF
+        Me.Parameters("pID_ACL").Value = C_RepSharedData.ID_ACL
+        Me.Parameters("pID_USERS").Value = C_RepSharedData.ID_USER
+        Me.Parameters("pID_Item").Value = _ID_Item
+        Me.Parameters("pTYP").Value = _Typ
     End Sub
     Private Sub SetConnStr()
         Dim Param As New CustomStringConnectionParameters(C_RepSharedData.GetReportConnectionString)
