@@ -130,7 +130,7 @@ Partial Public Class R_RechSo
 
         ' Joins the one-row table to the header query, with ID on the query side matching ID_KOPF
         ' in this table.
-        AddDatatableToReport(sdsReport, dt, "ZUSTEXT_DATEN", "wfp_REP_RECH_KOPF_SEL", "ID", "ID_KOPF")
+        AddDatatableToReport(TryCast(Me.DataSource, SqlDataSource), dt, "ZUSTEXT_DATEN", "wfp_REP_RECH_KOPF_SEL", "ID", "ID_KOPF")
 
     End Sub
     Private Sub ArtikelSummary(ByVal id_rech As String)
