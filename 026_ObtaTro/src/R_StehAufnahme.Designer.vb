@@ -1014,7 +1014,7 @@ Partial Class R_StehAufnahme
         '_fullname
         '
         Me._fullname.DataMember = "wfp_REP_ADR_MANDANT_SEL"
-        Me._fullname.Expression = "Iif(IsNullOrEmpty([NAME]),'' ,[NAME]) + Iif(IsNullOrEmpty([NAME]),'' ,' ' + [VORN" &
+        Me._fullname.Expression = "Iif(IsNullOrEmpty([NAME]),'' ,[NAME]) + Iif(IsNullOrEmpty([VORNAME]),'' ,' ' + [VORN" &
     "AME])" & Global.Microsoft.VisualBasic.ChrW(10)
         Me._fullname.Name = "_fullname"
         '
