@@ -125,16 +125,18 @@ Partial Public Class R_StehDM
 
         Dim n As Integer
         ' Columns run ACL4 to ACL0, so counting down checks ACL0 first and falls back to ACL1 and
-        ' onward. The first non-empty address wins. Only the first row is read, so the query must
-        ' return at least one row.
-        For n = tb.Columns.Count - 1 To 0 Step -1
-            If tb.Rows(0)(n).ToString() <> "" Then
-                ' A value of 17 is stored as "017". If every column is empty, the parameter keeps
-                ' its previous value.
-                pID_AdrMandant.Value = "0" + tb.Rows(0)(n).ToString
-                Exit For
-            End If
-        Next
+        ' onward. The first non-empty address wins. Only the first row is read. If no row comes
+        ' back, the parameter keeps its previous value.
+        If tb.Rows.Count > 0 Then
+            For n = tb.Columns.Count - 1 To 0 Step -1
+                If tb.Rows(0)(n).ToString() <> "" Then
+                    ' A value of 17 is stored as "017". If every column is empty, the parameter keeps
+                    ' its previous value.
+                    pID_AdrMandant.Value = "0" + tb.Rows(0)(n).ToString
+                    Exit For
+                End If
+            Next
+        End If
 
     End Sub
 
