@@ -58,8 +58,11 @@ Friend Class C_ReportHelper
     ''' </summary>
     Public Shared Function GenerateSQLfromDatatable(ByVal pDt As DataTable) As String
         If pDt.Rows.Count = 0 Then
+            Dim listOfNullColumns As List(Of String) = New List(Of String)
             For i = 0 To pDt.Columns.Count - 1
+                listOfNullColumns.Add("NULL [" & pDt.Columns(i).ColumnName & "]")
             Next
+            Return " SELECT M.* FROM (SELECT " + String.Join(" ,", listOfNullColumns.ToArray()) + " WHERE 1 = 0) M "
         End If
 
         Dim listOfSelects As List(Of String) = New List(Of String)
@@ -94,81 +97,83 @@ Friend Class C_ReportHelper
     ''' </summary>
     Public Shared Function FillZustexfRTF(ByVal ID As Integer, ByVal obj As Object) As String
         FillZustexfRTF = ""
-        Dim richServer As New RichEditDocumentServer() With {
+        Using richServer As New RichEditDocumentServer() With {
             .Text = obj.ToString()
         }
-        If Convert.IsDBNull(obj) = False Then
-            Dim stream As New MemoryStream(CType(obj, Byte()))
-            richServer.Document.LoadDocument(stream, DocumentFormat.Rtf)
-        End If
+            If Convert.IsDBNull(obj) = False Then
+                Using stream As New MemoryStream(CType(obj, Byte()))
+                    richServer.Document.LoadDocument(stream, DocumentFormat.Rtf)
+                End Using
+            End If
 
-        If richServer.Text <> "" Then
-            Dim Tab As DataTable, strScript As String, strTextbaustein As String
-            Dim strFunctionargument As String, i As Integer
+            If richServer.Text <> "" Then
+                Dim Tab As DataTable, strScript As String, strTextbaustein As String
+                Dim strFunctionargument As String, i As Integer
 
 
-            'Funktionsaufrufe  Textbausteine
-            Tab = DALReport.C_Data.Table("SELECT KURZ, LANG, PACKAGE_AUFRUF" &
-            " FROM T_TEXTBAUSTEIN")
-            ' Each short code found in the document is replaced by its LANG text. If
-            ' PACKAGE_AUFRUF is set, the code is replaced by the result of that database function
-            ' instead.
-            For i = 0 To Tab.Rows.Count - 1
-                If richServer.Document.FindAll(Tab.Rows(i)("KURZ").ToString(), SearchOptions.None).Length > 0 Then
-                    strTextbaustein = Tab.Rows(i)("PACKAGE_AUFRUF").ToString.Trim
-                    If strTextbaustein <> "" Then
-                        'Funktionsname extrahieren
-                        strScript = ""
-                        ' A call such as f('A', x) splits into the name f and the arguments 'A',
-                        ' x. Without parentheses the name stays empty, OBJECT_ID finds nothing and
-                        ' the not-defined text is used.
-                        If c_format.InStr(strTextbaustein, "(") <> 0 And c_format.Right(strTextbaustein, 1) = ")" Then
-                            strScript = c_format.Mid(strTextbaustein, 1, c_format.InStr(strTextbaustein, "(") - 1)
-                            strTextbaustein = c_format.Mid(strTextbaustein, c_format.InStr(strTextbaustein, "(") + 1)
-                            strTextbaustein = c_format.Mid(strTextbaustein, 1, strTextbaustein.Length - 1)
-                        End If
-                        ' The call is made only if an object with this name exists and is not a
-                        ' stored procedure.
-                        If CInt(DALReport.C_Data.Table(" Select  COUNT(name) " &
-                            " FROM dbo.sysobjects " &
-                            " WHERE   id = OBJECT_ID(N'" & strScript.Replace("'", "''") & "') " &
-                            " AND OBJECTPROPERTY(id, N'IsProcedure') = 0 ").Rows(0)(0)) > 0 Then
-                            'execute function
-                            Dim arrFunctionargument() As String = strTextbaustein.Split({","}, StringSplitOptions.None)
-                            strFunctionargument = ""
-                            ' Quoted arguments are passed as string literals with their quotes
-                            ' doubled. Every other argument is replaced by ID, so with ID 42 the
-                            ' arguments 'DE', x become 'DE',42.
-                            For a = 0 To arrFunctionargument.Length - 1
-                                strTextbaustein = arrFunctionargument(a).ToString.Trim
-                                If c_format.Left(strTextbaustein, 1) = "'" And c_format.Right(strTextbaustein, 1) = "'" Then 'String
-                                    strTextbaustein = c_format.Mid(strTextbaustein, 2, strTextbaustein.Length - 2)
-                                    strFunctionargument = strFunctionargument & If(strFunctionargument = "", "", ",") & "'" & strTextbaustein.Replace("'", "''") & "'"
-                                Else
-                                    strFunctionargument = strFunctionargument & If(strFunctionargument = "", "", ",") & ID
-                                End If
-                            Next a
-                            ' A failing call puts an error text into the document and the
-                            ' remaining codes are still filled.
-                            Try
-                                strTextbaustein = DALReport.C_Data.Table(" SELECT " & strScript & "(" & strFunctionargument & ")").Rows(0)(0).ToString
-                            Catch ex As Exception
-                                strTextbaustein = "Fehler!!!"
-                            End Try
+                'Funktionsaufrufe  Textbausteine
+                Tab = DALReport.C_Data.Table("SELECT KURZ, LANG, PACKAGE_AUFRUF" &
+                " FROM T_TEXTBAUSTEIN")
+                ' Each short code found in the document is replaced by its LANG text. If
+                ' PACKAGE_AUFRUF is set, the code is replaced by the result of that database function
+                ' instead.
+                For i = 0 To Tab.Rows.Count - 1
+                    If richServer.Document.FindAll(Tab.Rows(i)("KURZ").ToString(), SearchOptions.None).Length > 0 Then
+                        strTextbaustein = Tab.Rows(i)("PACKAGE_AUFRUF").ToString.Trim
+                        If strTextbaustein <> "" Then
+                            'Funktionsname extrahieren
+                            strScript = ""
+                            ' A call such as f('A', x) splits into the name f and the arguments 'A',
+                            ' x. Without parentheses the name stays empty, OBJECT_ID finds nothing and
+                            ' the not-defined text is used.
+                            If c_format.InStr(strTextbaustein, "(") <> 0 And c_format.Right(strTextbaustein, 1) = ")" Then
+                                strScript = c_format.Mid(strTextbaustein, 1, c_format.InStr(strTextbaustein, "(") - 1)
+                                strTextbaustein = c_format.Mid(strTextbaustein, c_format.InStr(strTextbaustein, "(") + 1)
+                                strTextbaustein = c_format.Mid(strTextbaustein, 1, strTextbaustein.Length - 1)
+                            End If
+                            ' The call is made only if an object with this name exists and is not a
+                            ' stored procedure.
+                            If CInt(DALReport.C_Data.Table(" Select  COUNT(name) " &
+                                " FROM dbo.sysobjects " &
+                                " WHERE   id = OBJECT_ID(N'" & strScript.Replace("'", "''") & "') " &
+                                " AND OBJECTPROPERTY(id, N'IsProcedure') = 0 ").Rows(0)(0)) > 0 Then
+                                'execute function
+                                Dim arrFunctionargument() As String = strTextbaustein.Split({","}, StringSplitOptions.None)
+                                strFunctionargument = ""
+                                ' Quoted arguments are passed as string literals with their quotes
+                                ' doubled. Every other argument is replaced by ID, so with ID 42 the
+                                ' arguments 'DE', x become 'DE',42.
+                                For a = 0 To arrFunctionargument.Length - 1
+                                    strTextbaustein = arrFunctionargument(a).ToString.Trim
+                                    If c_format.Left(strTextbaustein, 1) = "'" And c_format.Right(strTextbaustein, 1) = "'" Then 'String
+                                        strTextbaustein = c_format.Mid(strTextbaustein, 2, strTextbaustein.Length - 2)
+                                        strFunctionargument = strFunctionargument & If(strFunctionargument = "", "", ",") & "'" & strTextbaustein.Replace("'", "''") & "'"
+                                    Else
+                                        strFunctionargument = strFunctionargument & If(strFunctionargument = "", "", ",") & ID
+                                    End If
+                                Next a
+                                ' A failing call puts an error text into the document and the
+                                ' remaining codes are still filled.
+                                Try
+                                    strTextbaustein = DALReport.C_Data.Table(" SELECT " & strScript & "(" & strFunctionargument & ")").Rows(0)(0).ToString
+                                Catch ex As Exception
+                                    strTextbaustein = "Fehler!!!"
+                                End Try
+                            Else
+                                strTextbaustein = "[Ergebnis ist nicht definiert$]"
+                            End If
                         Else
-                            strTextbaustein = "[Ergebnis ist nicht definiert$]"
+                            strTextbaustein = Tab.Rows(i)("LANG").ToString
                         End If
-                    Else
-                        strTextbaustein = Tab.Rows(i)("LANG").ToString
+                        ' Replacement works on the same document, so inserted text is searched for the
+                        ' codes of later rows too.
+                        richServer.Document.ReplaceAll(Tab.Rows(i)("KURZ").ToString(), strTextbaustein, SearchOptions.None)
                     End If
-                    ' Replacement works on the same document, so inserted text is searched for the
-                    ' codes of later rows too.
-                    richServer.Document.ReplaceAll(Tab.Rows(i)("KURZ").ToString(), strTextbaustein, SearchOptions.None)
-                End If
-            Next i
-            Tab = Nothing
-            Return richServer.Document.GetRtfText(richServer.Document.Range)
-        End If
+                Next i
+                Tab = Nothing
+                Return richServer.Document.GetRtfText(richServer.Document.Range)
+            End If
+        End Using
     End Function
 
     ''' <summary>
@@ -216,7 +221,7 @@ Friend Class C_ReportHelper
         End If
         ' A null bit value becomes 0, and every other null becomes NULL.
         If DBNull.Value.Equals(dr(strFieldName)) Then
-            If strFieldType = "bit" Or strFieldType = "boolean" Then
+            If strFieldType.ToLower = "bit" Or strFieldType.ToLower = "boolean" Then
                 Return "0"
             Else
                 Return "NULL"
