@@ -136,9 +136,10 @@ Friend Class c_format
         End If
 
         ' This is the class's own IsNumeric: digits only, so "-1" or " 5" fail.
-        If IsNumeric(pArrSplit_Date(0)) And IsNumeric(pArrSplit_Date(1)) And IsNumeric(pArrSplit_Date(2)) Then
+        If IsNumeric(pArrSplit_Date(0)) And IsNumeric(pArrSplit_Date(1)) And IsNumeric(pArrSplit_Date(2)) _
+            And pArrSplit_Date(0) <> "" And pArrSplit_Date(1) <> "" And pArrSplit_Date(2) <> "" Then
             ' Wenn "30" und "02" korrekt übergeben ist
-            Dim pVal_check1 As Boolean = pArrSplit_Date(0) <= 31 And pArrSplit_Date(1) <= 12
+            Dim pVal_check1 As Boolean = pArrSplit_Date(0) >= 1 And pArrSplit_Date(0) <= 31 And pArrSplit_Date(1) >= 1 And pArrSplit_Date(1) <= 12
             ' auch nur Jahr "82" muß stimmen 
             Dim pVal_check2 As Boolean = pArrSplit_Date(2) <= DateTime.MaxValue.Year
 
@@ -203,14 +204,16 @@ Friend Class c_format
             End If
 
             If IsNumeric(pArrSplit_Date(0)) And IsNumeric(pArrSplit_Date(1)) And IsNumeric(pArrSplit_Date(2)) _
-                And IsNumeric(pArrSplit_Time(0)) And IsNumeric(pArrSplit_Time(1)) And IsNumeric(pArrSplit_Time(2)) Then
+                And IsNumeric(pArrSplit_Time(0)) And IsNumeric(pArrSplit_Time(1)) And IsNumeric(pArrSplit_Time(2)) _
+                And pArrSplit_Date(0) <> "" And pArrSplit_Date(1) <> "" And pArrSplit_Date(2) <> "" _
+                And pArrSplit_Time(0) <> "" And pArrSplit_Time(1) <> "" And pArrSplit_Time(2) <> "" Then
                 ' Wenn "30" und "02" korrekt übergeben ist
-                Dim pVal_check1 As Boolean = pArrSplit_Date(0) <= 31 And pArrSplit_Date(1) <= 12
+                Dim pVal_check1 As Boolean = pArrSplit_Date(0) >= 1 And pArrSplit_Date(0) <= 31 And pArrSplit_Date(1) >= 1 And pArrSplit_Date(1) <= 12
                 ' auch nur Jahr "82" muß stimmen 
                 Dim pVal_check2 As Boolean = pArrSplit_Date(2) <= DateTime.MaxValue.Year
                 ' auch Zeit muß stimmen
                 '00:00:00
-                Dim pVal_check3 As Boolean = pArrSplit_Time(0) <= 24 And pArrSplit_Time(1) <= 60 And pArrSplit_Time(2) <= 60
+                Dim pVal_check3 As Boolean = pArrSplit_Time(0) < 24 And pArrSplit_Time(1) < 60 And pArrSplit_Time(2) < 60
 
                 If pVal_check1 And pVal_check2 And pVal_check3 Then
 
