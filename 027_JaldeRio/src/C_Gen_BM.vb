@@ -115,10 +115,10 @@ Public Class C_Gen_BM
         '===============================================================
         ' BM_KOPF_FREE (Freifelder)
         '===============================================================
-        Call lr.AddColumn(30, "").WithJoin("INNER JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID").Build()
-        ' Column 30 has no expression, only the INNER JOIN to BM_KOPF_FREE, and every free field
-        ' from 31 to 55 depends on it. Picking any free field therefore drops each header that has
-        ' no BM_KOPF_FREE row, unlike the LEFT JOINs everywhere else. A header with two
+        Call lr.AddColumn(30, "").WithJoin("LEFT JOIN BM_KOPF_FREE ON BM_KOPF_FREE.ID_BM_KOPF = BM_KOPF.ID").Build()
+        ' Column 30 has no expression, only the LEFT JOIN to BM_KOPF_FREE, and every free field
+        ' from 31 to 55 depends on it. A header that has no BM_KOPF_FREE row still keeps its
+        ' row, with NULL free fields, like the LEFT JOINs everywhere else. A header with two
         ' BM_KOPF_FREE rows would show up twice.
         Call lr.AddColumn(31, "BM_KOPF_FREE.FREIDATUM1").WithLocStringIds("2057").WithCaptionGroup(lGrFree).WithFormat("dd.MM.yyyy").DependsOn(30).Build()
         Call lr.AddColumn(32, "BM_KOPF_FREE.FREIDATUM2").WithLocStringIds("2058").WithCaptionGroup(lGrFree).WithFormat("dd.MM.yyyy").DependsOn(30).Build()
@@ -277,7 +277,7 @@ Public Class C_Gen_BM
         Call lr.AddColumn(245, "USERS_HAB.KURZ").WithLocStringIds("60").WithCaptionGroup(C_Gen_Groups.GrUni_HabDaten).DependsOn(239) _
                               .WithJoin("LEFT JOIN USERS USERS_HAB ON USERS_HAB.ID = HAB.ID_USERS").Build() 'User
         Call lr.AddColumn(246, "USERS_AND_HAB.KURZ").WithLocStringIds("61").WithCaptionGroup(C_Gen_Groups.GrUni_HabDaten).DependsOn(239) _
-                              .WithJoin("LEFT JOIN USERS USERS_AND_HAB ON USERS_AND_HAB.ID = HAB.ID_USERS").Build() 'User (Ände)
+                              .WithJoin("LEFT JOIN USERS USERS_AND_HAB ON USERS_AND_HAB.ID = HAB.ID_USERS_ANDERUNG").Build() 'User (Ände)
         Call lr.AddColumn(247, "HAB.DATUM").WithLocStringIds("62").WithCaptionGroup(C_Gen_Groups.GrUni_HabDaten).WithFormat("dd.MM.yyyy").DependsOn(239).Build() 'Datum (angelegt)
         Call lr.AddColumn(248, "HAB.DATUM_ANDERUNG").WithLocStringIds("63").WithCaptionGroup(C_Gen_Groups.GrUni_HabDaten).WithFormat("dd.MM.yyyy").DependsOn(239).Build() 'Datum (geändert)
         ' Column 249 owns the HAB_LOS_KOPF join, taken from the line's ID_LOS_KOPF. Every lot
@@ -748,7 +748,7 @@ Public Class C_Gen_BM
                     .ColumnIds = New List(Of Integer) From {11, 12, 13, 14}
                 })
         ' Free data lists 31 to 45 and the five KURZ lookups. Each of these depends on column 30,
-        ' so it goes through the INNER JOIN on BM_KOPF_FREE.
+        ' so it goes through the LEFT JOIN on BM_KOPF_FREE.
         lConfig.Sections.Add(New GenDataPreview.PreviewSection() With {
                     .SectionType = GenDataPreview.PreviewSectionType.Field,
                     .Title = "Freidaten", .TitleLocId = 0,
