@@ -31,7 +31,7 @@ Public Class C_Gen_BRIRIVO_TDN
         ' For this node only, cancelled notes (DATUM_STORNO set) are dropped. Only goods lines
         ' with ID_WARENKATALOG_NUR_INFO set are kept.
         If pNodeTag = "LFS_RECH_WAREN" Then
-            fromSql = GetFromSQL(95, fromSql)
+            fromSql = GetFromSQL(80, fromSql)
             whereSql = whereSql & If(whereSql = "", "", " AND ") & " LIEFERSCHEIN.DATUM_STORNO IS NULL AND LIEFERSCHEIN_WAREN.ID_WARENKATALOG_NUR_INFO IS NOT NULL "
         End If
         Return (fromSql, whereSql)
