@@ -1242,7 +1242,7 @@ Public Class C_Gen_BRIRIVO_TO
             .SectionType = GenDataPreview.PreviewSectionType.Field,
             .Title = "Transport 1$",
             .TitleLocId = 2286,
-            .ColumnIds = New List(Of Integer) From {2, 18, 13, 14, 4, 5, 22, 51, 16, 17, 15}
+            .ColumnIds = New List(Of Integer) From {2, 18, 13, 14, 4, 5, 37, 51, 16, 17, 15}
         })
         config.Sections.Add(New GenDataPreview.PreviewSection() With {
             .SectionType = GenDataPreview.PreviewSectionType.Field,
