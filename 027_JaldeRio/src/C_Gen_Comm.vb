@@ -513,12 +513,13 @@ Friend Class C_Gen_Comm
       ' Builds one signed sum over all categories for column 500012. The first term is multiplied
       ' by 0 when the category has IST_KALK_AUSSCHLIESSEN set. Otherwise it gets no sign when the
       ' category is outgoing and -1* when it is not. Later terms are joined with + or - from
-      ' IST_AUSGANGSRECHNUNG. For categories 1 (outgoing) and 2 (not outgoing) this gives
+      ' IST_AUSGANGSRECHNUNG, or with +0* when IST_KALK_AUSSCHLIESSEN is set. For categories 1
+      ' (outgoing) and 2 (not outgoing) this gives
       ' "ISNULL(RK.MENGE1*RK.PREIS_EINH1,0)-ISNULL(RK.MENGE2*RK.PREIS_EINH2,0)". ISNULL makes a
       ' category without an invoice count as 0 instead of turning the whole sum NULL.
       pKalkAusschliessenColExp = pKalkAusschliessenColExp & If(pKalkAusschliessenColExp = "",
         If(CBool(rahmenTable.Rows(i).Item("IST_KALK_AUSSCHLIESSEN")), "0*", If(CBool(rahmenTable.Rows(i).Item("IST_AUSGANGSRECHNUNG")), "", "-1*")),
-        If(CBool(rahmenTable.Rows(i).Item("IST_AUSGANGSRECHNUNG")), "+", "-")) & String.Format("ISNULL(RK.MENGE{0}*RK.PREIS_EINH{1},0)", pAdrKatId, pAdrKatId)
+        If(CBool(rahmenTable.Rows(i).Item("IST_KALK_AUSSCHLIESSEN")), "+0*", If(CBool(rahmenTable.Rows(i).Item("IST_AUSGANGSRECHNUNG")), "+", "-"))) & String.Format("ISNULL(RK.MENGE{0}*RK.PREIS_EINH{1},0)", pAdrKatId, pAdrKatId)
 
 
       builder.AddColumn(pFieldID + 0, If(pAdrKatSichtbarkeit, tableDataAlias & ".NUMMER", "NULL")).
@@ -844,7 +845,7 @@ Friend Class C_Gen_Comm
                 DependsOn(warenFirstColumnID + 0).WithJoin(" LEFT JOIN T_KLR_BETRIEBSNR " & warenFirstFieldFreiTextAlias & " ON " & warenFirstFieldFreiTextAlias & ".ID = " & warenTableAlias & ".ID_T_KLR_BETRIEBSNR").WithCaption(tmpTXT("1546") & " " & tmpTXT("721")).WithCaptionGroup(pCapGroupREWVisibility).
                 Build()
         builder.AddColumn(warenFirstColumnID + 18, If(pAdrKatSichtbarkeit, warenFirstFieldFreiTextAlias & ".LANG", "NULL")).
-                DependsOn(warenFirstColumnID + 17).WithCaption(tmpTXT("1546") & " " & tmpTXT("721")).WithCaptionGroup(pCapGroupREWVisibility).
+                DependsOn(warenFirstColumnID + 17).WithCaption(tmpTXT("1546")).WithCaptionGroup(pCapGroupREWVisibility).
                 Build()
         builder.AddColumn(warenFirstColumnID + 19, If(pAdrKatSichtbarkeit, warenTableAlias & "_T_MWST.KURZ", "NULL")).
                 DependsOn(warenFirstColumnID + 0).WithJoin(" LEFT JOIN T_MWST " & warenTableAlias & "_T_MWST ON " & warenTableAlias & "_T_MWST.ID = " & warenTableAlias & ".ID_T_MWST").WithCaption(tmpTXT("726")).WithCaptionGroup(pCapGroupREWVisibility).
