@@ -42,7 +42,7 @@ Public Class C_Gen_GeoFreiObjectTyp
         lBuilder.AddColumn(7, "GEO_TYP_OBJECT_TABLE.DATUM").WithLocStringIds("62").WithFormat("dd.MM.yyyy").WithCaptionGroup(lColText).Build()
         lBuilder.AddColumn(8, "GEO_TYP_OBJECT_TABLE.DATUM_ANDERUNG").WithLocStringIds("63").WithFormat("dd.MM.yyyy").WithCaptionGroup(lColText).Build()
 
-        lBuilder.AddColumn(9, "GEO_TYP_OBJECT_TABLE.BEMERKUNG").WithLocStringIds("967").WithFormat("dd.MM.yyyy").WithCaptionGroup(lColText).Build()
+        lBuilder.AddColumn(9, "GEO_TYP_OBJECT_TABLE.BEMERKUNG").WithLocStringIds("967").WithCaptionGroup(lColText).Build()
 
         ' This join returns one row per field, so a type appears once for each of its fields
         ' whenever it is active.
