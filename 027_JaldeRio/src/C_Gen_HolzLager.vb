@@ -121,7 +121,7 @@ Public Class C_Gen_HolzLager
         builder.AddColumn(117, "VERTRAG_KOPF.KURS").WithLocStringIds("3973").WithFormat("0.0000").WithCaptionGroup(GroupVertrag).DependsOn(100).Build()
         builder.AddColumn(118, "T_WAEHRUNG.KURZ").WithLocStringIds("3312").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN T_WAEHRUNG ON T_WAEHRUNG.ID = VERTRAG_KOPF.ID_T_WAEHRUNG").DependsOn(100).Build()
         builder.AddColumn(119, "ACL_ORG.KURZ").WithLocStringIds("91").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN ACL ACL_ORG ON ACL_ORG.ID = VERTRAG_KOPF.ID_ACL_ORG").DependsOn(100).Build()
-        builder.AddColumn(120, "T_ME.KURZ").WithLocStringIds("4573").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN T_ME ON T_ME.ID = VERTRAG_KOPF.ID_T_ME_TRANSPORT").DependsOn(100).Build()
+        builder.AddColumn(120, "T_ME_TRANSPORT.KURZ").WithLocStringIds("4573").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN T_ME T_ME_TRANSPORT ON T_ME_TRANSPORT.ID = VERTRAG_KOPF.ID_T_ME_TRANSPORT").DependsOn(100).Build()
         builder.AddColumn(121, "T_TRANSPORTMITTEL.LANG").WithLocStringIds("2209").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN T_TRANSPORTMITTEL ON T_TRANSPORTMITTEL.ID = VERTRAG_KOPF.ID_T_TRANSPORTMITTEL").DependsOn(100).Build()
         builder.AddColumn(122, "AK_VK.NAME").WithLocStringIds("2093").WithCaptionGroup(GroupVertrag).WithJoin("LEFT JOIN AUFTRAG_KOPF AK_VK ON AK_VK.ID = VERTRAG_KOPF.ID_AUFTRAG_KOPF").DependsOn(100).Build()
         ' Builds one comma-separated string of nation codes per contract, sorted by LDNR. FOR XML
@@ -142,10 +142,10 @@ Public Class C_Gen_HolzLager
         ' Uses the GEO_POS join defined on column 132, so selecting only the X coordinate still
         ' pulls in that join through DependsOn(132).
         builder.AddColumn(133, "dbo.GetCoordinate_X(GEO_POS.GEO)").WithLocStringIds("1875").WithFormat("0f").WithCaptionGroup(GroupVertrag).DependsOn(132).Build()
-        ' This is an INNER JOIN, unlike the others. Selecting any column from 141 to 175 drops
+        ' This is a LEFT JOIN like the others. Selecting any column from 141 to 175 keeps
         ' every row that has no VERTRAG_KOPF_FREE record, including storage items without a
         ' contract.
-        builder.AddColumn(140, "").WithJoin("INNER JOIN VERTRAG_KOPF_FREE ON VERTRAG_KOPF_FREE.ID_VERTRAG_KOPF = VERTRAG_KOPF.ID").DependsOn(100).Build()
+        builder.AddColumn(140, "").WithJoin("LEFT JOIN VERTRAG_KOPF_FREE ON VERTRAG_KOPF_FREE.ID_VERTRAG_KOPF = VERTRAG_KOPF.ID").DependsOn(100).Build()
         builder.AddColumn(141, "VERTRAG_KOPF_FREE.FREIDATUM1").WithLocStringIds("769").WithFormat("dd.MM.yyyy").WithCaptionGroup(GroupVertrag).DependsOn(140).Build()
         builder.AddColumn(142, "VERTRAG_KOPF_FREE.FREIDATUM2").WithLocStringIds("770").WithFormat("dd.MM.yyyy").WithCaptionGroup(GroupVertrag).DependsOn(140).Build()
         builder.AddColumn(143, "VERTRAG_KOPF_FREE.FREIDATUM3").WithLocStringIds("771").WithFormat("dd.MM.yyyy").WithCaptionGroup(GroupVertrag).DependsOn(140).Build()
