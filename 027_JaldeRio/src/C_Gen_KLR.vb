@@ -95,8 +95,8 @@ Public Class C_Gen_KLR
         cBur.AddColumn(21, "ADR_ARB.NUMMER").WithLocStringIds("1000").WithCaptionGroup(cGr30).WithJoin("LEFT JOIN ADR ADR_ARB On ADR_ARB.ID = KLR.ID_ADR_ARB").Build()
         cBur.AddColumn(22, "ADR_ARB.KURZBEZEICHNUNG").WithLocStringIds("1003").WithCaptionGroup(cGr30).DependsOn(21).Build()
 
-        cBur.AddColumn(24, "MONTH(ZEIT_ERFASSUNG.DATUM_BUCHUNG)").WithFormat("0").WithCaptionGroup(cGr10).Build()
-        cBur.AddColumn(25, "YEAR(ZEIT_ERFASSUNG.DATUM_BUCHUNG)").WithFormat("0x").WithCaptionGroup(cGr10).Build()
+        cBur.AddColumn(24, "MONTH(KLR.DATUM_BUCHUNG)").WithFormat("0").WithCaptionGroup(cGr10).Build()
+        cBur.AddColumn(25, "YEAR(KLR.DATUM_BUCHUNG)").WithFormat("0x").WithCaptionGroup(cGr10).Build()
 
         cBur.AddColumn(26, "ADR_KU.NUMMER").WithLocStringIds("1000").WithCaptionGroup(cGr29).WithJoin("LEFT JOIN ADR ADR_KU On ADR_KU.ID = KLR.ID_ADR_KU").Build()
         cBur.AddColumn(27, "ADR_KU.KURZBEZEICHNUNG").WithLocStringIds("1003").WithCaptionGroup(cGr29).DependsOn(26).Build()
@@ -243,7 +243,7 @@ Public Class C_Gen_KLR
                 New GenDataPreview.PreviewSection() With {
                     .SectionType = GenDataPreview.PreviewSectionType.Card,
                     .Title = "waren", .TitleLocId = 735,
-                    .ColumnIds = {56, 31, 33}.ToList})
+                    .ColumnIds = {36, 31, 33}.ToList})
         cConfig.Sections.Add(
                 New GenDataPreview.PreviewSection() With {
                     .SectionType = GenDataPreview.PreviewSectionType.Card,
