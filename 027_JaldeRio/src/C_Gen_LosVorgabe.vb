@@ -78,7 +78,7 @@ Public Class C_Gen_LosVorgabe
         ' The lower and upper length bounds share caption 571 and are told apart by 418 and 1625,
         ' as with the class columns above.
         builder.AddColumn(17, "LOS_VORGABE.LAENGE_VON").WithLocStringIds("571", "418").WithFormat(strLangeFormat).WithCaptionGroup(strGrp).Build()
-        builder.AddColumn(18, "LOS_VORGABE.LAENGE_BIS").WithLocStringIds("571", "1625").WithFormat("0.0").WithCaptionGroup(strGrp).Build()
+        builder.AddColumn(18, "LOS_VORGABE.LAENGE_BIS").WithLocStringIds("571", "1625").WithFormat(strLangeFormat).WithCaptionGroup(strGrp).Build()
 
         builder.AddColumn(19, "T_RINDENKENNZ.KURZ").WithLocStringIds("517").WithCaptionGroup(strGrp).WithJoin("LEFT JOIN T_RINDENKENNZ ON T_RINDENKENNZ.ID = LOS_VORGABE.ID_T_RINDENKENNZ").Build()
         builder.AddColumn(20, "T_RINDENKENNZ.LANG").WithLocStringIds("518").WithCaptionGroup(strGrp).DependsOn(19).Build()
