@@ -241,7 +241,7 @@ Public Class C_Gen_ZeitErfassung
 		mbGen.AddColumn(165, "T_AUFTRAGSART.LANG").DependsOn(164).Build()
 
 		mbGen.AddColumn(167, "T_QUASATOR.WO_KURZ").WithLocStringIds("2806").WithCaptionGroup(C_Gen_Groups.GrUni_AuftragQuasator).DependsOn(126).Build()
-		mbGen.AddColumn(168, "T_QUASATOR.WO_KURZ").WithLocStringIds("2807").WithCaptionGroup(C_Gen_Groups.GrUni_AuftragQuasator).DependsOn(167).Build()
+		mbGen.AddColumn(168, "T_QUASATOR.WO_LANG").WithLocStringIds("2807").WithCaptionGroup(C_Gen_Groups.GrUni_AuftragQuasator).DependsOn(167).Build()
 
 		' This is a third ACL reference, so it gets its own alias and a suffix like column
 		' 110.
