@@ -9,7 +9,7 @@ Public Class C_ObneZoGenDLL
             Return _ID_ACL
         End Get
         Set(ByVal value As Integer)
-            _isChange = (_ID_ACL <> value)
+            _isChange = _isChange OrElse (_ID_ACL <> value)
             _ID_ACL = value
         End Set
     End Property
@@ -18,7 +18,7 @@ Public Class C_ObneZoGenDLL
             Return _ID_USER
         End Get
         Set(ByVal value As Integer)
-            _isChange = (_ID_USER <> value)
+            _isChange = _isChange OrElse (_ID_USER <> value)
             _ID_USER = value
         End Set
     End Property
@@ -28,7 +28,7 @@ Public Class C_ObneZoGenDLL
             Return _language
         End Get
         Set(ByVal value As String)
-            _isChange = (_language <> value)
+            _isChange = _isChange OrElse (_language <> value)
             _language = value
         End Set
     End Property
