@@ -42,7 +42,8 @@ Public Class C_SqlDataSource
 
         Select Case table
             Case "LOS_VORGABE"
-                strTag = " AND (" & Mid(ACL_ORG("LOS_VORGABE", ID_ACL), 6) & " OR LOS_VORGABE.ID_ACL_ORG IS NULL)"
+                strTag = ACL_ORG("LOS_VORGABE", ID_ACL)
+                If strTag <> "" Then strTag = " AND (" & Mid(strTag, 6) & " OR LOS_VORGABE.ID_ACL_ORG IS NULL)"
             Case "VERTRAG_KOPF"
                 strTag = "SELECT VERTRAG_KOPF.ID " &
             "FROM VERTRAG_KOPF LEFT JOIN VERTRAG_RAHMEN ON VERTRAG_RAHMEN.ID_VERTRAG_KOPF = VERTRAG_KOPF.ID " &
