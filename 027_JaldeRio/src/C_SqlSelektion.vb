@@ -72,13 +72,14 @@ Public Class C_SqlSelektion
                 Dim thisModCol As GenColumn = moduleGen.GetColumn(iFieldID)
                 If intOperator = 9 Or intOperator = 10 Then
                     sValue = ""
+                    sSQLField = moduleGen.GetColumnSQL(iFieldID, False, False)
                 Else
                     sSQLField = moduleGen.GetColumnSQL(iFieldID, False, False)
 
                     Select Case thisModCol.TypOfField
                         Case "date", "datetime"
 
-                            If sValue = "" Then Exit Select
+                            If sValue = "" Then sSQLField = "" : Exit Select
                             If IsNumeric(sValue) And Not IsDate(sValue) Then
                                 sValue = "CONVERT(datetime, '" & Format(Today, "dd.MM.yyyy") & "', 104)" &
                                     IIf(InStr(sValue, "-") = 0, "+", "") & sValue
@@ -87,7 +88,7 @@ Public Class C_SqlSelektion
                             End If 'Code to convert date according sql server (syntax)
 
                         Case "numeric"
-                            If sValue = "" Then Exit Select
+                            If sValue = "" Then sSQLField = "" : Exit Select
                             If OperatorCode(intOperator) = "IN" Then
                                 Dim arrNumIN() As String = Strings.Split(sValue, ",")
                                 sValue = ""
@@ -137,8 +138,8 @@ Public Class C_SqlSelektion
                     End Select
                 End If
                 sqlMainFROM = moduleGen.GetFromSQL(iFieldID, sqlMainFROM)
-                If sSelSQL <> "" AndAlso Right(sSelSQL, 4) <> " OR " AndAlso Right(sSelSQL, 1) <> "(" Then sSelSQL &= " AND "
                 If sSQLField <> "" Then
+                    If sSelSQL <> "" AndAlso Right(sSelSQL, 4) <> " OR " AndAlso Right(sSelSQL, 1) <> "(" Then sSelSQL &= " AND "
                     If thisModCol.TypOfField = "datetime" Then
                         sSelSQL &= "CONVERT(DATETIME, FORMAT(" & sSQLField & ",'yyyy-MM-dd HH:mm:ss'), 120) " & OperatorCode(intOperator) & If(sValue = "", "", " " & sValue)
                     Else
