@@ -1,4 +1,5 @@
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports JaldeRio.DALLgen
 
 Public Class SqlGenerator
@@ -174,6 +175,7 @@ Public Class SqlGenerator
             If Not forJoinOnly Then
                 'Add ERROR message
                 _selectParts.Add($"'!!!Column ID {columnId} not found!!!'")
+                _SQLColumnsIds.Add(columnId)
             End If
             Exit Sub
         End If
@@ -284,7 +286,7 @@ Public Class SqlGenerator
                 Dim refCol = _module.GetColumn(refId)
                 If refCol Is Nothing Then Continue For
                 Dim refExpr As String = ResolveFieldExpression(refCol, False, False, isNgFallback)
-                expr = expr.Replace($"@{refId}", refExpr)
+                expr = Regex.Replace(expr, $"@{refId}(?!\d)", Function(m) refExpr)
             Next
         End If
         'Ja Columna tiek lietota New Generator vajadzībām
