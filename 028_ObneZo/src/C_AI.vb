@@ -196,7 +196,7 @@ Public Class C_AI
         ' Disclaimer anzeigen
 
         'Isolated functioN, for yes button Text To "Ja, dauerhaft"
-        AddHandler XtraMessageBox.Showing, New EventHandler(Of DevExpress.XtraEditors.XtraMessageShowingArgs)(
+        Dim showingHandler As New EventHandler(Of DevExpress.XtraEditors.XtraMessageShowingArgs)(
         Sub(sender, e)
             ' Buttons are matched by DialogResult rather than by text, so the labels are replaced
             ' whatever language the message box was created in.
@@ -214,7 +214,8 @@ Public Class C_AI
                 End If
             Next
         End Sub)
-
+        AddHandler XtraMessageBox.Showing, showingHandler
+        Try
 
         ' Both questions must be answered Yes. A No to this first one returns without touching the
         ' stored setting.
@@ -237,6 +238,9 @@ Public Class C_AI
         End If
 
         Return True
+        Finally
+            RemoveHandler XtraMessageBox.Showing, showingHandler
+        End Try
     End Function
 
     '-------------------------------------------------------------------------------------------
@@ -625,7 +629,7 @@ Public Class C_AI
     '-------------------------------------------------------------------------------------------
     Public Shared Function ValidateDataSize(rowCount As Integer, columnCount As Integer) As Boolean
         ' ===== PERFORMANCE SCHUTZ =====
-        Dim estimatedSizeMB = rowCount * columnCount * 50 ' 50 bytes per cell average
+        Dim estimatedSizeMB = CLng(rowCount) * columnCount * 50 ' 50 bytes per cell average
         Dim maxSizeMB As Double = C_Optionen.GetDouble("AI_CHAT_MAX_FILE") * 1024 * 1024
 
         If estimatedSizeMB > maxSizeMB Then
