@@ -250,6 +250,8 @@ Public Class C_AI_AdrSearch
                     Return lBytes
                 End Using
             End Using
+        Catch ex As OperationCanceledException When ct.IsCancellationRequested
+            Throw
         Catch ex As System.Exception
             Return Nothing
         End Try
