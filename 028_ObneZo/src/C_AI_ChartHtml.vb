@@ -372,7 +372,7 @@ Public Class C_AI_ChartHtml
   Private Shared Function Esc(ByVal pText As String) As String
     ' Null or empty text yields "".
     If String.IsNullOrEmpty(pText) Then Return ""
-    Return pText.Replace("<", "&lt;").Replace(">", "&gt;")
+    Return pText.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;")
   End Function
 
 End Class
