@@ -175,7 +175,8 @@ Public Class C_AI_ChatHistory
             lChanged = False
             For Each lPrefix As String In FillerPrefixes
                 ' A text that is only a filler phrase is kept rather than emptied.
-                If lT.Length > lPrefix.Length AndAlso lT.StartsWith(lPrefix, StringComparison.OrdinalIgnoreCase) Then
+                If lT.Length > lPrefix.Length AndAlso lT.StartsWith(lPrefix, StringComparison.OrdinalIgnoreCase) _
+                    AndAlso Not Char.IsLetterOrDigit(lT.Chars(lPrefix.Length)) Then
                     lT = lT.Substring(lPrefix.Length).TrimStart(" "c, ","c, ":"c, "-"c, "–"c)
                     lChanged = True
                     Exit For
