@@ -275,12 +275,16 @@ Public Class C_AI_Selektion
                 Dim pDate As Date
                 Dim pOffset As Integer
                 ' Both padded and unpadded day and month are accepted, always parsed as de-DE.
-                Dim pOk As Boolean = DateTime.TryParseExact(pValue, {"dd.MM.yyyy", "d.M.yyyy"},
-                                                            Globalization.CultureInfo.GetCultureInfo("de-DE"),
-                                                            Globalization.DateTimeStyles.None, pDate)
-                ' Any integer is accepted as a day offset; there is no range check.
-                If Not pOk Then pOk = Integer.TryParse(pValue, pOffset)
-                If Not pOk Then Throw New ArgumentException($"Ungültiger Datumswert '{pValue}' (erwartet TT.MM.JJJJ oder Tagesversatz).")
+                ' In an in list, each comma-separated entry is checked on its own.
+                For Each pPart As String In If(pOpId = 8, pValue.Split(","c), New String() {pValue})
+                    Dim pItem As String = pPart.Trim()
+                    Dim pOk As Boolean = DateTime.TryParseExact(pItem, {"dd.MM.yyyy", "d.M.yyyy"},
+                                                                Globalization.CultureInfo.GetCultureInfo("de-DE"),
+                                                                Globalization.DateTimeStyles.None, pDate)
+                    ' Any integer is accepted as a day offset; there is no range check.
+                    If Not pOk Then pOk = Integer.TryParse(pItem, pOffset)
+                    If Not pOk Then Throw New ArgumentException($"Ungültiger Datumswert '{pItem}' (erwartet TT.MM.JJJJ oder Tagesversatz).")
+                Next
             Case "numeric"
                 ' Token-Zahl: Punkt als Dezimaltrenner.
                 If pOpId = 8 Then
