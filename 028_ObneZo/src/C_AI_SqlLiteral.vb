@@ -83,9 +83,9 @@ Friend Class C_AI_SqlLiteral
             Case "date"
                 ' yyyyMMdd and the ISO form with T are read by SQL Server the same way under any
                 ' language or DATEFORMAT setting.
-                Return $"'{ParseDate(pRawValue):yyyyMMdd}'"
+                Return $"'{ParseDate(pRawValue).ToString("yyyyMMdd", CultureInfo.InvariantCulture)}'"
             Case "datetime"
-                Return $"'{ParseDate(pRawValue):yyyy-MM-ddTHH:mm:ss}'"
+                Return $"'{ParseDate(pRawValue).ToString("yyyy-MM-ddTHH:mm:ss", CultureInfo.InvariantCulture)}'"
             ' Any unrecognised type is treated as text.
             Case Else
                 Return $"N'{EscapeText(pRawValue)}'"
