@@ -137,7 +137,7 @@ Public Class C_AI_SqlTools
       {"tables", lIst},
       {"count", lIst.Count}
     }
-    If lIst.Count >= 300 Then lOut("note") = "Auf 300 Tabellen begrenzt – searchTerm verwenden."
+    If lDt.Rows.Count >= 300 Then lOut("note") = "Auf 300 Tabellen begrenzt – searchTerm verwenden."
     Return Task.FromResult(lOut.ToString(Formatting.None))
   End Function
 
@@ -321,9 +321,9 @@ Public Class C_AI_SqlTools
   ' Entfernt Blockkommentare, Zeilenkommentare und String-Literale, damit Schlüsselwörter und
   ' Tabellennamen nur dort geprüft werden, wo sie wirklich als SQL wirken.
   Private Shared Function StripCommentsAndStrings(pSql As String) As String
-    Dim lOhneBlockKommentar As String = Regex.Replace(pSql, "/\*.*?\*/", " ", RegexOptions.Singleline)
-    Dim lOhneZeilenKommentar As String = Regex.Replace(lOhneBlockKommentar, "--[^\r\n]*", " ")
-    Return Regex.Replace(lOhneZeilenKommentar, "'([^']|'')*'", "''")
+    Return Regex.Replace(pSql, "'(?:[^']|'')*'|/\*.*?\*/|--[^\r\n]*",
+                         Function(pMatch As Match) If(pMatch.Value.StartsWith("'"), "''", " "),
+                         RegexOptions.Singleline)
   End Function
 
   ' -------------------------------------------------------------------------------------------------
@@ -387,7 +387,7 @@ Public Class C_AI_SqlTools
     Next
     ' Sparsamkeit: 'SELECT *' transportiert ungefragt alles. COUNT(*) ist ein Aggregat und bleibt erlaubt.
     If Regex.IsMatch(Regex.Replace(lOhneDeko, "COUNT\s*\(\s*\*\s*\)", "COUNT_ALL", RegexOptions.IgnoreCase),
-                     "(?:SELECT|,)\s*(?:\[?\w+\]?\.)?\*", RegexOptions.IgnoreCase) _
+                     "(?:\bSELECT(?:\s+(?:ALL|DISTINCT)\b)?(?:\s*\bTOP\s*(?:\([^()]*\)|[\d.]+)(?:\s*PERCENT\b)?(?:\s*WITH\s+TIES\b)?)?|,)\s*(?:(?:\[[^\]]*\]|""[^""]*""|\w+)\s*\.\s*)*\*", RegexOptions.IgnoreCase) _
     Then Throw New ArgumentException("'SELECT *' ist nicht erlaubt – benötigte Spalten einzeln angeben " &
                                      "(COUNT(*) ist erlaubt).")
   End Sub
