@@ -76,9 +76,12 @@ Friend Class C_AI_ToolResultFormatter
     mRoot("returnedRows") = mReturned
     mRoot("truncated") = mTruncated
 
-    ' rowCount is the full count, so a large result gets the note even when nothing was cut.
-    If mTruncated OrElse pData.Rows.Count > pGridRowsThreshold Then
+    ' A cut result says that rows are missing. A large result that was not cut only gets the
+    ' hint to narrow the question; the rows of pData may already be limited by the query itself.
+    If mTruncated Then
       mRoot("note") = "Ergebnis gekürzt bzw. umfangreich. Sage dem Benutzer offen, dass nicht alle Zeilen enthalten sind, und schlage eine engere Frage vor (Zeitraum, Sortiment, Top-N)."
+    ElseIf pData.Rows.Count > pGridRowsThreshold Then
+      mRoot("note") = "Ergebnis umfangreich. Schlage bei Bedarf eine engere Frage vor (Zeitraum, Sortiment, Top-N)."
     End If
 
     Return mRoot.ToString(Newtonsoft.Json.Formatting.None)
