@@ -85,9 +85,9 @@ Partial Public Class C_Angebot
                     If j = 1 Then
                         ' Quotes are doubled for the SQL literal. The text is cut to the widths
                         ' declared for @AngebotHolz: 300 for COL1 and 150 for the others.
-                        strID_ANGEBOT_HOLZ(j) = "'" & Left(strID_ANGEBOT_HOLZ(j).Replace("'", "''"), 300) & "'"
+                        strID_ANGEBOT_HOLZ(j) = "'" & Left(strID_ANGEBOT_HOLZ(j), 300).Replace("'", "''") & "'"
                     Else
-                        strID_ANGEBOT_HOLZ(j) = "'" & Left(strID_ANGEBOT_HOLZ(j).Replace("'", "''"), 150) & "'"
+                        strID_ANGEBOT_HOLZ(j) = "'" & Left(strID_ANGEBOT_HOLZ(j), 150).Replace("'", "''") & "'"
                     End If
                 Else
                     strID_ANGEBOT_HOLZ(j) = "NULL"
