@@ -31,7 +31,7 @@ Partial Public Class C_Angebot
                 alGroups.Add(WfpNGgen.C_Gen.GetColumn(WfpNGgen.C_Gen.TypGen("ANGEBOT_HDS"), alID(i), True, True, "") <> "")
 
                 If alGroups(alGroups.Count - 1) Then
-                    sHDSOrderby = sHDSOrderby & IIf(sHDSOrderby = "", "", ",") & (i + 1)
+                    sHDSOrderby = sHDSOrderby & IIf(sHDSOrderby = "", "", ",") & alGroups.Count
                 End If
             End If
         Next
