@@ -30,10 +30,10 @@ Partial Public Class C_Angebot
             ' This guarantees slots 0 to 2 even when the stored value has fewer "|" parts.
             ReDim Preserve a_strConfig(2)
             strConfig = a_strConfig(0)
-            bolohneMWST = a_strConfig(1).ToString = "1"
+            bolohneMWST = a_strConfig(1) = "1"
             ' The "0" prefix lets an empty third part read as 0. Example: "3" becomes "03", which
             ' is 3.
-            intNkLevel = "0" & a_strConfig(2).ToString
+            intNkLevel = "0" & a_strConfig(2)
         End If
         dtConfig = Nothing
         '-------
@@ -332,7 +332,8 @@ Partial Public Class C_Angebot
         Dim dt As DataTable
         dt = DorlaVex.C_Data.Table(Strsubtotal)
 
-        ' The last row of the result is not printed.
+        ' The last row is the grand total that SaveCol writes after the lots and subtotals; the
+        ' table prints the rows before it.
         For intRowHolz As Integer = 0 To dt.Rows.Count - 2
             ReDim Preserve pXRW(UBound(pXRW) + 1)
             pXRW(UBound(pXRW)) = New DevExpress.XtraReports.UI.XRTableRow()
