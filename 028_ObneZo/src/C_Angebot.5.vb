@@ -59,6 +59,10 @@ Partial Public Class C_Angebot
         ms = Nothing
         ms = New MemoryStream
         Using report As XtraReport = CreateAngebotDocument(ID_ANGEBOT_Kopf, rTyp, strRepTemplatePath)
+            If report Is Nothing Then
+                WaitCursor.Close()
+                Return strReturn
+            End If
             report.ExportToPdf(strFile, C_PrintXtra.AddPdfDocumentDescription(nrString, "Angebot", C_SharedData.User_Lang, C_Optionen.GetNumber("PDFQUALITY")))
             ' Keeps the rendered document in memory as well, for the print copy saved below.
             report.PrintingSystem.SaveDocument(ms)
