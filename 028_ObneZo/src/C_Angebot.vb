@@ -36,11 +36,11 @@ Partial Public Class C_Angebot
                 BeginTransaction()
                 Try
                     ExecuteSQL("wfp_ANGEBOT_KOPF_DEL", ParBindInt32("ID", arID(i)))
-                    bolReturn = True
                     Commit()
                 Catch ex As Exception
                     Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.ERROR_)
                     Rollback()
+                    bolReturn = False
                 End Try
             Next
         End If
@@ -194,7 +194,7 @@ Partial Public Class C_Angebot
         For i As Integer = 1 To 12
             strProc = strProc & IIf(i = 1, "", ",") & "COLUMN_NAME" & i & " = "
             If alCap.Count >= i Then
-                strProc = strProc & "'" & Left(alCap(i - 1).ToString.Replace("'", "''"), 25) & "'"
+                strProc = strProc & "'" & Left(alCap(i - 1).ToString, 25).Replace("'", "''") & "'"
             Else
                 strProc = strProc & "NULL"
             End If
