@@ -208,7 +208,7 @@ Public Class C_AufgabeNG
 
         Dim module_ = C_Module.getModuleCaptionName(pItem.ModuleId, pItem.ModuleName)
         ' The caption has the form "Item2: Item1" from the module lookup.
-        Dim caption = $"{module_.Item2}: {module_.Item1}"
+        Dim caption = If(String.IsNullOrEmpty($"{module_.Item2}{module_.Item1}"), Nothing, $"{module_.Item2}: {module_.Item1}")
         Return If(String.IsNullOrEmpty(caption), pItem.ModuleName, caption)
     End Function
 
