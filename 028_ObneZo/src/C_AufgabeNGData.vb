@@ -129,8 +129,8 @@ Friend Class C_AufgabeNGData
     End Sub
 
     Private Shared Function ParDateTime(pName As String, pValue As Date?) As SqlClient.SqlParameter
-        ' A Nothing date is passed as DateTime.MinValue, not as DBNull, so both insert and update
-        ' send that value for an empty DATUM_VON or DATUM_BIS.
+        ' ParBindDateTime sends DateTime.MinValue as DBNull, so both insert and update store NULL
+        ' for an empty DATUM_VON or DATUM_BIS.
         Return DorlaVex.C_Data.ParBindDateTime(pName, If(pValue, DateTime.MinValue))
     End Function
 
