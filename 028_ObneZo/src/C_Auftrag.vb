@@ -215,7 +215,10 @@ Public Class C_Auftrag
             Dim arTmp As String = ucNummer.Value
             With New F_InputBox
                 While True
-                    If Not .Run("", ucNummer.ValueCaption, arTmp, "", 15) Then Return 0
+                    If Not .Run("", ucNummer.ValueCaption, arTmp, "", 15) Then
+                        .Dispose()
+                        Return 0
+                    End If
                     ucNummer.Value = arTmp
                     If bolFOK = True Then
                         If arTmp = "" Then
@@ -586,7 +589,7 @@ Public Class C_Auftrag
 
         Dim cCModule As ModuleConfig = C_Gen.FillModuleColumns(strSource, "")
         dtR = C_Data.Table("SELECT CONFIG_WAREN FROM AUFTRAG_KOPF_WAREN WHERE ID  = " & ID_KOPF_WAREN)
-        If IsDBNull(dtR.Rows(0)(0)) Then
+        If dtR.Rows.Count = 0 OrElse IsDBNull(dtR.Rows(0)(0)) Then
             sStrColId = "105;103" 'Bezeichnung,Menge
             sBolSum = False
             sIntMaxSetBox = 0
@@ -597,8 +600,8 @@ Public Class C_Auftrag
             Dim t1() As String = Split(dtR.Rows(0)(0), "|")
             ReDim Preserve t1(2)
             sStrColId = t1(0)
-            sBolSum = t1(1).ToString = "1"
-            sIntMaxSetBox = "0" & t1(2).ToString
+            sBolSum = t1(1) = "1"
+            sIntMaxSetBox = "0" & t1(2)
         End If
         dtR = Nothing
 
@@ -651,7 +654,7 @@ Public Class C_Auftrag
             If Not bolColAusblenden AndAlso ix = strColCaption.Count - 1 Then
                 strCaption = C_Loc.LoadColString(0, "1822", "")("1822")
             Else
-                strCaption = C_Gen.GetColumnCaption(arColSel(ix), cCModule)
+                strCaption = C_Gen.GetColumnCaption(CStr(strColCaption(ix)), cCModule)
             End If
             If (bolColAusblenden AndAlso (ix = strColCaption.Count - 2 Or ix = strColCaption.Count - 3)) = False Then tabHead(UBound(tabHead)).Cells.Add(GenTabHeaderCell(strCaption, alFormatSet(ix)))
         Next
@@ -753,7 +756,7 @@ Public Class C_Auftrag
             strTitle = dt.Rows(0)("NUMMER").ToString
         End If
 
-        strFilename = strTitle & ".pdf"
+        strFilename = c_format.replaceIlegallCharFilename(strTitle & ".pdf", "_")
         dt = Nothing
 
         If File.Exists(strPath & strFilename) Then
