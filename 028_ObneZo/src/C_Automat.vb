@@ -200,7 +200,7 @@ Public Class C_Automat
                 End If
 
 
-                ok = Cl_Vertrag.Run(ID, .Rows(I).Item("Vertrag_Id"), Cl_Import.ID_KOPF_MODELS, FileName)
+                If Not Cl_Vertrag.Run(ID, .Rows(I).Item("Vertrag_Id"), Cl_Import.ID_KOPF_MODELS, FileName) Then ok = False
             Next
 
         End With
@@ -511,7 +511,7 @@ Public Class C_Automat
             Dim LosNummer As String = ""
             ' The next lot number is the highest numeric LOSNR of this header plus one. For
             ' example, existing lots 1, 2 and "A" give 3, and a header without lots gives 1.
-            LosNummer = C_Data.Table("select isnull(max(LOSNR),0)+1 from HAB_LOS_KOPF where ISNUMERIC(LOSNR)=1 AND ID_HAB_KOPF = " & habkopId).Rows(0)(0).ToString
+            LosNummer = C_Data.Table("select isnull(max(TRY_CONVERT(int, LOSNR)),0)+1 from HAB_LOS_KOPF where ISNUMERIC(LOSNR)=1 AND ID_HAB_KOPF = " & habkopId).Rows(0)(0).ToString
 
             ' An existing lot with the computed number is reused instead of inserted again.
             Dim dtLos As DataTable = C_Data.Table("SELECT ID FROM HAB_LOS_KOPF WHERE ID_HAB_KOPF = " & habkopId & " AND LOSNR = '" & LosNummer & "'")
@@ -576,9 +576,9 @@ Public Class C_Automat
         idMdls = Nothing
 
         Dim ds As New DataSet()
-        Dim fs As New FileStream(FileName, FileMode.Open, FileAccess.Read)
-        ds.ReadXml(fs)
-        fs.Close()
+        Using fs As New FileStream(FileName, FileMode.Open, FileAccess.Read)
+            ds.ReadXml(fs)
+        End Using
 
         Dim Cl_NG_mobile As New C_Imp_NG_mobile
 
@@ -776,7 +776,7 @@ Public Class C_Automat
                 End Try
             End If
 
-            If ds.Tables("Kopfdaten").Columns.Contains("GEAENDERT_AM") Then
+            If ds.Tables.Contains("Kopfdaten") AndAlso ds.Tables("Kopfdaten").Columns.Contains("GEAENDERT_AM") Then
                 ' True only when the stored GEAENDERT_AM compares lower than the new value.
                 If ds.Tables("Kopfdaten").Rows(0)("GEAENDERT_AM") < newDatum Then
                     ret = True
@@ -982,20 +982,23 @@ ex.Message,, )
 
             Dim liErrDat As New ArrayList
             Dim cl_imp As C_Imp = Nothing
+            ' bolBusy marks a type already running elsewhere, whose flag the Finally leaves set.
+            Dim bolBusy As Boolean = False
+            Try
 
             Select Case strNodekey
 
                 Case "IMPELDAT"
                 Case "IMPORTFHP"
                     If cl_automat.isRunJALVEVIA Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunJALVEVIA = True
                         cl_imp = New C_Imp("IMPORTFHP", -1)
                     End If
                 Case "IMPORTNGDATEI"
                     If cl_automat.isRunNG_Mobile Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunNG_Mobile = True
                         Dim ErrTxt As String = ""
@@ -1010,7 +1013,7 @@ ex.Message,, )
                     End If
                 Case "IMPORTWFP"
                     If cl_automat.isRunWFP_Mobile Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunWFP_Mobile = True
                         cl_imp = New C_Imp("IMPORTWFP", -1)
@@ -1018,14 +1021,14 @@ ex.Message,, )
                 Case "IMPORTVERTRAG"
 
                     If cl_automat.isRunVertrag_Mobile Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunVertrag_Mobile = True
                         cl_imp = New C_Imp("IMPORTVERTRAG", -1)
                     End If
                 Case "STEHIMPAPR"
                     If cl_automat.isRunStehImport Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunStehImport = True
                         Dim ErrTxt As String = ""
@@ -1035,7 +1038,7 @@ ex.Message,, )
                     End If
                 Case "STEHEXPREC"
                     If cl_automat.isRunStehExport Then
-                        Exit Function
+                        bolBusy = True : Exit Function
                     Else
                         cl_automat.isRunStehExport = True
                         Dim ErrTxt As String = ""
@@ -1124,7 +1127,8 @@ ex.Message,, )
                 Next
             End If
 
-
+            Finally
+            If Not bolBusy Then
             Select Case strNodekey
 
                 Case "IMPELDAT"
@@ -1143,6 +1147,8 @@ ex.Message,, )
 
                 Case Else
             End Select
+            End If
+            End Try
         End Function
         Private Sub AddLogEntry(strType As String, strText As String, strFileName As String)
             ' Nothing is logged when the log folder does not exist, and errors while writing the

@@ -188,6 +188,7 @@ namespace Microsoft.Data.SqlClient
             // The type of a geometry made from text (F_GMapAddGeo's check of a drawn area).
             s = Regex.Replace(s, @"\btsql_geo_fromtext\(([^()]*)\)\s*\.STGeometryType\s*\(\s*\)", "tsql_geo_type(tsql_geo_fromtext($1))", I);
             s = Regex.Replace(s, @"\bLEN\s*\(", "LENGTH(", I);
+            s = Regex.Replace(s, @"\bTRY_CONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_try_convert('$1',", I);
             s = Regex.Replace(s, @"\bCONVERT\s*\(\s*([A-Za-z]+[0-9]*)\s*(\(\s*(\d+\s*(,\s*\d+\s*)?|MAX\s*)\))?\s*,", "tsql_convert('$1',", I);
             // CAST(x AS date/datetime): the date CONVERT gives; such a datetime + a CONVERTed time adds as SQL Server's datetimes do.
             for (string was = null; was != s; ) { was = s; s = Regex.Replace(s, @"\bCAST\s*\((?<x>(?:[^()]|\((?<d>)|\)(?<-d>))*?(?(d)(?!)))\s+AS\s+(?<t>date|datetime|datetime2|smalldatetime)\s*\)", "tsql_convert('${t}',${x})", I); }

@@ -16,7 +16,7 @@ namespace Microsoft.Data.SqlClient
         {
             if (_registered) return;
             _registered = true;
-            foreach (var t in new[] { typeof(Convert_), typeof(DataLength), typeof(DateAdd), typeof(DateSum), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(Concat), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoEndCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(CustTransportmittelGet), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
+            foreach (var t in new[] { typeof(Convert_), typeof(TryConvert), typeof(DataLength), typeof(DateAdd), typeof(DateSum), typeof(DateDiff), typeof(DatePart), typeof(Left), typeof(Right), typeof(Concat), typeof(CharIndex), typeof(ServerProperty), typeof(FullTextServiceProperty), typeof(GeoEnvPoint), typeof(GeoType), typeof(GeoCoord), typeof(GeoEndCoord), typeof(GeoSrid), typeof(GeoWkt), typeof(GeoFromText), typeof(CustPolterToolTip), typeof(CustTransportmittelGet), typeof(GetCoordX), typeof(GetCoordY), typeof(GetCoordXDms), typeof(GetCoordYDms), typeof(GetPolygonArea), typeof(GetGeometryDistance), typeof(IsNumeric), typeof(GetFileName) })
                 SqliteFunction.RegisterFunction(t);
         }
 
@@ -76,6 +76,20 @@ namespace Microsoft.Data.SqlClient
                             default: return date.Value.ToString(DateFormat, CultureInfo.InvariantCulture);
                         }
                 }
+            }
+        }
+
+        /// <summary>tsql_try_convert('type', value[, style]): TRY_CONVERT, NULL where CONVERT fails.</summary>
+        [SqliteFunction(Name = "tsql_try_convert", Arguments = -1, FuncType = FunctionType.Scalar)]
+        private sealed class TryConvert : SqliteFunction
+        {
+            public override object Invoke(object[] args)
+            {
+                string type = Text(args[0]).ToLowerInvariant();
+                if (args[1] is string && (type == "int" || type == "bigint" || type == "smallint" || type == "tinyint")
+                    && !long.TryParse(((string)args[1]).Trim(), NumberStyles.AllowLeadingSign, CultureInfo.InvariantCulture, out _)) return DBNull.Value;
+                try { return new Convert_().Invoke(args); }
+                catch (Exception e) when (e is FormatException || e is InvalidCastException || e is OverflowException) { return DBNull.Value; }
             }
         }
 
