@@ -374,6 +374,7 @@ Public Class C_BririvoAnnahmeschein
                     End If
 
                 Else
+                    .Dispose()
                     Exit Do
                 End If
             Loop
@@ -405,6 +406,7 @@ Public Class C_BririvoAnnahmeschein
 
 
         Dim bolOK As Boolean = True
+        Dim bolAsked As Boolean = False
         Dim dt As DataTable
         ' If any note cannot be locked, nothing is deleted.
         For i As Integer = 0 To UBound(arrID)
@@ -422,13 +424,14 @@ Public Class C_BririvoAnnahmeschein
                 " INNER JOIN  JALVEVIA_ACCEPTANCE_NOTE ON JALVEVIA_ACCEPTANCE_NOTE.ID_JALVEVIA_FILE = JALVEVIA_FILE.ID " &
                 " WHERE   ANNAHMESCHEIN.ID=0" & CInt(arrID(i)))
 
-            If dt.Rows.Count > 0 Then
+            If Not bolAsked AndAlso dt.Rows.Count > 0 Then
                 ' The first note whose status is not 10, or that was already sent, asks one
-                ' question. The answer decides for the whole batch, and no further notes are
-                ' checked.
+                ' question. The answer decides for the whole batch; after a Yes the later notes
+                ' are still locked but not asked about.
                 If dt.Rows(0).Item("ID_T_JALVEVIA_STATUS").ToString <> "10" OrElse dt.Rows(0)("DATUM_SENDEN").ToString <> "" Then
                     bolOK = MsgBoxResult.Yes = C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.YesNo, "", "")
-                    Exit For
+                    bolAsked = True
+                    If Not bolOK Then Exit For
                 End If
             End If
             dt = Nothing
