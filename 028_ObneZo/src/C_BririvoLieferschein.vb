@@ -843,7 +843,7 @@ Public Class C_BririvoLieferschein
 
             Dim InfF As New CalneRio.F_InputBox
             Do
-                If Not InfF.Run("", colLang.Item("2864"), sName, "", 50) Then Return ""
+                If Not InfF.Run("", colLang.Item("2864"), sName, "", 50) Then InfF.Dispose() : Return ""
                 ' A blank name is asked for again.
                 If Trim(sName) = "" Then Continue Do
 
@@ -893,7 +893,7 @@ Public Class C_BririvoLieferschein
                         Dim wert As String = .Value
                         Dim iFrm As New CalneRio.F_InputBox
                         Do
-                            If Not iFrm.Run("", .ValueCaption, wert, "", 50) Then GoTo Ende
+                            If Not iFrm.Run("", .ValueCaption, wert, "", 50) Then iFrm.Dispose() : GoTo Ende
                             .Value = wert
                         Loop While Not iv.Check() ' wenn End ungleich True dann true und somit den Loop beenden
                         iFrm.Dispose()
@@ -1169,8 +1169,7 @@ Ende:
                 ' If the latest JALVEVIA file has left status "10", or the note was already sent, the
                 ' user must confirm. No cancels the whole deletion.
                 If dtb.Rows(0)("ID_T_JALVEVIA_STATUS").ToString() <> "10" OrElse dtb.Rows(0)("DATUM_SENDEN").ToString() <> "" Then
-                    If C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.JaNeinFrage) <> MsgBoxResult.Yes Then lockOK = False
-                    Exit For
+                    If C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.JaNeinFrage) <> MsgBoxResult.Yes Then lockOK = False : Exit For
                 End If
             End If
             dtb = Nothing
