@@ -111,18 +111,17 @@ Public Class C_BririvoTransport
             Dim adrTechEmail As String = C_Data.Table($"SELECT TECH_EMAIL FROM ADR WHERE ID  ={ID_OldTransporter}").Rows(0).Item("TECH_EMAIL")
 
             C_LogistikJALVEVIA_Comm.Email_JALVEVIA(clsJALVEVIA, ID_OldTransporter, adrTechEmail, output, "")
+        End If
 
-
-            ' Writes back the storno date and user read before the update, or NULL where they were
-            ' empty. Between those two writes, CreateEmailData and the mail see the order as
-            ' cancelled. The document columns cleared before are refilled by DruckTransport below.
-            C_Data.ExecuteSQL($"UPDATE TRANSPORTAUFTRAG SET
+        ' Writes back the storno date and user read before the update, or NULL where they were
+        ' empty. Between those two writes, CreateEmailData and the mail see the order as
+        ' cancelled. The document columns cleared before are refilled by DruckTransport below.
+        C_Data.ExecuteSQL($"UPDATE TRANSPORTAUFTRAG SET
          DATUM_STORNO = {If(IsDBNull(dt.Rows(0).Item("DATUM_STORNO")), "NULL", CalbeTra.c_format.TransDateTime_toSQL(CDate(dt.Rows(0).Item("DATUM_STORNO"))))}
         , ID_USERS_STORNO = {If(IsDBNull(dt.Rows(0).Item("ID_USERS_STORNO")), "NULL", dt.Rows(0).Item("ID_USERS_STORNO"))}
         WHERE ID=" & ID_Kopf)
 
-            DruckTransport(ID_Kopf)
-        End If
+        DruckTransport(ID_Kopf)
 
     End Sub
 
@@ -313,6 +312,7 @@ err1:
                 Dim DlgName As New F_InputBox
                 Do
                     If Not DlgName.Run("", ucNumber.ValueCaption, strValue, "", 50) Then
+                        DlgName.Dispose()
                         Return strResult
                     End If
                     ucNumber.Value = strValue
@@ -881,6 +881,7 @@ error1:
             Dim DlgName As New F_InputBox
             Do
                 If Not DlgName.Run("", If(isVorlage, colLoc("2864"), colLoc("2192")), strNumber, "") Then
+                    DlgName.Dispose()
                     Return 0
                 End If
 
@@ -923,7 +924,7 @@ error1:
             Next
             dtField = Nothing
 
-            Dim id = Copy(IdSource, strNumber, 0, lFields)
+            Dim id = Copy(IdSource, strNumber, intNumber, lFields)
             If isVorlage Then
                 C_Data.ExecuteSQL(
                                 "UPDATE TRANSPORTAUFTRAG SET IST_VORLAGE =1 WHERE ID=0" & id
@@ -1058,11 +1059,13 @@ error1:
                              " WHERE   TRANSPORTAUFTRAG.ID=0" & arrIds(i))
                 If dt1.Rows.Count > 0 Then
                     ' A status other than 10, or a set DATUM_SENDEN, means the carrier may already
-                    ' know the order. Either answer ends the check loop, so this answer decides
-                    ' for the whole batch.
+                    ' know the order. A No answer ends the check loop; Yes goes on with the
+                    ' checks for the next order.
                     If dt1.Rows(0).Item("ID_T_JALVEVIA_STATUS").ToString <> "10" OrElse dt1.Rows(0).Item("DATUM_SENDEN").ToString <> "" Then
-                        bolResult = C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.JaNein, "", "") = MsgBoxResult.Yes
-                        Exit For
+                        If C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.JaNein, "", "") <> MsgBoxResult.Yes Then
+                            bolResult = False
+                            Exit For
+                        End If
                     End If
                 End If
                 dt1 = Nothing
@@ -1470,6 +1473,7 @@ C_Data.ParBindInt32("pID", arrIds(i)))
             Dim strSelVal As String = ""
             Dim DlgName As New F_GridHelp
             If DlgName.Run(dtGrid, "TA_GROUP", strSelIDs) = False Then
+                DlgName.Dispose()
                 GroupTransport_Add = False
                 Exit Function
             End If
