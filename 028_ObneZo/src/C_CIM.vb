@@ -349,9 +349,7 @@ Public Class C_CIM
     ''' </summary>
     Public Shared Function Copy(parentForm As Form, ID_Source As Integer) As Integer
 
-        Dim Nummer As String = "~" & C_SharedData.ID_User
-
-        Nummer = C_Data.Table("SELECT NUMMER FROM CIM_KOPF WHERE ID = " & ID_Source).Rows(0).Item("NUMMER").ToString
+        Dim Nummer As String = GetNewNummer()
 
         Dim retNummer As Object = C_Data.Table("wfp_CIM_KOPF_INS" _
                               , C_Data.ParBindInt32("pID_ACL", C_SharedData.ID_ACL) _
