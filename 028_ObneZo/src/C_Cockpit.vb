@@ -356,6 +356,7 @@ Public Class C_Cockpit
             Dim rfont = createWfont(applyFontName, applySize)
             If rfont IsNot Nothing Then doc.AppearanceCaption.Font = rfont
         End If
+        tFont.Dispose()
 
     End Sub
 
