@@ -778,11 +778,10 @@ Public Class C_EldatExport
             If Not GetStringValue(drPro, "AMOUNT_VALUE_2") = "" Then
                 'Es gibt 2 Mengen
                 ' Stk. und m3 oder Kilo
-                If CInt("0" & GetStringValue(drPro, "AMOUNT_VALUE_2")) > 0 Then
-                    ' This is reached only when AMOUNT_VALUE_2 with the "0" prefix converts to a
-                    ' positive integer. "3.2" becomes 3 and is kept, "0.4" becomes 0 and is
-                    ' skipped. The value written is the original column value, not the rounded
-                    ' one.
+                If ToNullableDouble(GetValue(drPro, "AMOUNT_VALUE_2")) > 0 Then
+                    ' This is reached only when AMOUNT_VALUE_2 converts to a positive number.
+                    ' "3.2" and "0.4" are kept, zero and negative values are skipped. The value
+                    ' written is the original column value.
                     Dim Amount As New EldatSmart.Amount() With {
                         .AmountValue = GetValue(drPro, "AMOUNT_VALUE_2"),
                         .AmountUnit = GetValue(drPro, "AMOUNT_UNIT_2")
