@@ -41,7 +41,7 @@ Public Class C_Foerder
       End If
 
       dtNummer = C_Data.Table("SELECT NUMMER FROM FOERDER_KOPF WHERE ID = " & intID)
-      If dtNummer.Rows.Count = 1 Then strNummer = dtNummer.Rows(0).Item("NUMMER").ToString()
+      If dtNummer.Rows.Count = 1 Then strNummer = dtNummer.Rows(0).Item("NUMMER").ToString() Else strNummer = ""
       dtNummer = Nothing
 
       ' Answering No skips only this order. The result keeps whatever the previous pass set.
