@@ -185,14 +185,8 @@ Public Class C_GenNr
         If pos_DD <> 0 Then mFormatNr = Left(mFormatNr, pos_DD - 1) & Right("00" & CStr(System.DateTime.Today.Day), 2) & Mid(mFormatNr, pos_DD + 2)
         If pos_dd_s <> 0 Then mFormatNr = Left(mFormatNr, pos_dd_s - 1) & Right("00" & CStr(System.DateTime.Today.Day), 2) & Mid(mFormatNr, pos_dd_s + 2)
 
-        ' ACL and NUM are located after the date parts are filled in, because the branch name
-        ' can change the length. For example, "ACL-NUM" with branch "HQ1" gives "HQ1-NUM".
-        pos_ACL = InStr(mFormatNr, "ACL")
-        If pos_ACL <> 0 Then mFormatNr = Left(mFormatNr, pos_ACL - 1) & mVermBez & Mid(mFormatNr, pos_ACL + 3)
-
-        pos_NUM = InStr(mFormatNr, "NUM")
-
-        ' A lowercase x also marks the counter field.
+        ' A lowercase x also marks the counter field. The run of X is found before ACL is
+        ' filled in, so letters of the branch name never count as the counter field.
         mFormatNr = mFormatNr.Replace("x", "X")
         pos_X_begin = InStr(mFormatNr, "X")
         pos_X_end = -1
@@ -202,6 +196,18 @@ Public Class C_GenNr
                 pos_X_end = ix
             Next
         End If
+
+        ' ACL and NUM are located after the date parts are filled in, because the branch name
+        ' can change the length. For example, "ACL-NUM" with branch "HQ1" gives "HQ1-NUM".
+        ' A run of X after ACL moves by the length difference.
+        pos_ACL = InStr(mFormatNr, "ACL")
+        If pos_ACL <> 0 Then mFormatNr = Left(mFormatNr, pos_ACL - 1) & mVermBez & Mid(mFormatNr, pos_ACL + 3)
+        If pos_ACL <> 0 AndAlso pos_ACL < pos_X_begin Then
+            pos_X_begin = pos_X_begin + Len(mVermBez) - 3
+            pos_X_end = pos_X_end + Len(mVermBez) - 3
+        End If
+
+        pos_NUM = InStr(mFormatNr, "NUM")
 
         ' An unlocked field with no pattern is left for manual entry.
         If control_IsLock() = False And mFormatNr = "" Then
