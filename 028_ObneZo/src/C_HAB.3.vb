@@ -81,7 +81,7 @@ Partial Public Class c_hab
         ElseIf AllOrEmpty.Rows.Count = 1 Then
             ' A single group that already holds the target address means there is nothing to
             ' change.
-            If (AllOrEmpty.Rows(0).Item("CNT").ToString = "" OrElse AllOrEmpty.Rows(0).Item("CNT") = 0) OrElse AllOrEmpty.Rows(0).Item("ID_ADR").ToString = WRID.ToString Then
+            If (AllOrEmpty.Rows(0).Item("CNT").ToString = "" OrElse AllOrEmpty.Rows(0).Item("CNT") = 0) OrElse AllOrEmpty.Rows(0).Item("ID_ADR").ToString = If(WRID = 0, "", WRID.ToString) Then
                 Return False
             End If
         End If
