@@ -42,6 +42,7 @@ Public Class C_HolzLager
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", ucMssgBoxTyp.Fehler, "", "")
                 Rollback()
+                bolRet = False
             End Try
 
         End If
