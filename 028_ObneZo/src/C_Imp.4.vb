@@ -60,7 +60,7 @@ Partial Public Class C_Imp
                 For i = 0 To dtFeld.Rows.Count - 1
                     If dtFeld.Rows(i)("FIELD_WFP") = "ID_ADR_WB" AndAlso dtFeld.Rows(i)("TABLE_WFP") = "HAB_KOPF_DEF" Then
                         If dtFeld.Rows(i)("TABLE_XML") = "HAB" Then
-                            If Wert = 0 Then Wert = convID_ADR_WB(dsXML.Tables(dtFeld.Rows(i)("TABLE_XML")).Rows(0).Item(dtFeld.Rows(i)("FIELD_XML")).ToString)
+                            If Wert = 0 AndAlso dsXML.Tables.Contains("HAB") AndAlso dsXML.Tables("HAB").Columns.Contains(dtFeld.Rows(i)("FIELD_XML")) AndAlso dsXML.Tables("HAB").Rows.Count > 0 Then Wert = convID_ADR_WB(dsXML.Tables(dtFeld.Rows(i)("TABLE_XML")).Rows(0).Item(dtFeld.Rows(i)("FIELD_XML")).ToString)
                         ElseIf dtFeld.Rows(i)("TABLE_XML") = "FIXVALUE" AndAlso dtFeld.Rows(i)("FIELD_XML") = "" Then
                             If Wert = 0 Then Wert = convID_ADR_WB(dtFeld.Rows(i)("FIXVALUE").ToString)
                         Else
