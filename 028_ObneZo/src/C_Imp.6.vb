@@ -45,7 +45,7 @@ Partial Public Class C_Imp
                         wert = dsXML.Tables(dtFeld.Rows(ir).Item("TABLE_XML")).Rows(iPolter).Item(dtFeld.Rows(ir).Item("FIELD_XML")).ToString
                     End If
                 Case "Holz"
-                    ' Only Holz checks that the table and column exist; if either is missing, an
+                    ' Holz checks that the table and column exist; if either is missing, an
                     ' empty value is saved.
                     If posHolz <> -1 AndAlso dsXML.Tables.Contains(dtFeld.Rows(ir).Item("TABLE_XML")) Then
                         If dsXML.Tables(dtFeld.Rows(ir).Item("TABLE_XML")).Columns.contains(dtFeld.Rows(ir).Item("FIELD_XML")) Then
@@ -54,10 +54,10 @@ Partial Public Class C_Imp
                     End If
                 Case Else
                     ' FIXVALUE with no XML field takes the constant from the mapping row. Any
-                    ' other table is read from its first row.
+                    ' other table is read from its first row, if the table exists and has rows.
                     If dtFeld.Rows(ir).Item("TABLE_XML") = "FIXVALUE" AndAlso dtFeld.Rows(ir).Item("FIELD_XML") = "" Then
                         wert = dtFeld.Rows(ir).Item("FIXVALUE").ToString
-                    Else
+                    ElseIf dsXML.Tables.Contains(dtFeld.Rows(ir).Item("TABLE_XML")) AndAlso dsXML.Tables(dtFeld.Rows(ir).Item("TABLE_XML")).Rows.Count > 0 Then
                         wert = dsXML.Tables(dtFeld.Rows(ir).Item("TABLE_XML")).Rows(0).Item(dtFeld.Rows(ir).Item("FIELD_XML")).ToString
                     End If
 
