@@ -181,7 +181,9 @@ Partial Public Class C_Imp
                     ' Each row is matched on module, position and KURZ. Later matches overwrite
                     ' earlier ones, so with a duplicate KURZ the last row's ID wins. With no
                     ' match, a new entry is inserted, dtReltable is reloaded and the search
-                    ' repeats. The loop ends only on a match, an empty Modul or empty input.
+                    ' repeats once. The loop ends on a match, an empty Modul, empty input or
+                    ' after one insert.
+                    Dim bEingefuegt As Boolean = False
                     Do
                         Dim a As Integer
                         For a = 0 To dtReltable.Rows.Count - 1
@@ -201,7 +203,8 @@ Partial Public Class C_Imp
                         Next
                         If Modul <> "" And Value = "" Then
 
-                            If _Value = "" Then Exit Do
+                            If _Value = "" Or bEingefuegt Then Exit Do
+                            bEingefuegt = True
                             ' The new ID is MAX(ID)+1 within the INSERT itself. KURZ and LANG both
                             ' get the imported text, one row per matching EINST_REL_POS.
                             SQL = "INSERT INTO T_RELTABLE (ID,ID_T_RELTABLE_TYP,KURZ,LANG) " & _
@@ -245,10 +248,11 @@ Partial Public Class C_Imp
                         ' Conversion uses the current culture. Text that does not convert leaves
                         ' Value empty, so nothing is written.
                         Dim zahl As Double = Value
-                        ' Two decimals, at most the last 11 characters, comma turned into a dot
-                        ' for SQL. German culture, "1234,5" gives "1234,50", then "1234.50".
+                        ' Two decimals, more than 11 characters without sign leaves Value empty,
+                        ' comma turned into a dot for SQL. German culture, "1234,5" gives
+                        ' "1234,50", then "1234.50".
                         Value = Format(zahl, "0.00")
-                        Value = Microsoft.VisualBasic.Right(Value, 11)
+                        If Len(Value.TrimStart("-"c)) > 11 Then Value = ""
                         Value = Value.Replace(",", ".")
                     Catch ex As Exception
                         Value = ""
