@@ -91,17 +91,21 @@ Partial Public Class C_Imp
                 Case "IMPORTWFP", "IMPORTNG", "IMPORTFHP"
                     For i = 0 To dtFeld.Rows.Count - 1
                         If dtFeld.Rows(i)("FIELD_MIDETOR").ToString = "ID_AUFTRAG_KOPF" Then
+                            Dim bolAsked As Boolean = False
                             Try
                                 ' The wait form is closed so the message box is not hidden behind
                                 ' it, then reopened.
                                 SplashScreenManager.CloseForm()
                                 _bolAuftragUpd = Meldung("SI-HE-18", ucMssgBoxTyp.YesNo, "", "") = vbYes
+                                bolAsked = True
 
                                 SplashScreenManager.ShowForm(CType(Meform, Form), GetType(WaitForm), True, True, False)
                             Catch ex As Exception
                                 ' If the wait form cannot be closed or reopened, the question is
-                                ' still asked.
-                                _bolAuftragUpd = Meldung("SI-HE-18", ucMssgBoxTyp.YesNo, "", "") = vbYes
+                                ' still asked, but only once.
+                                If Not bolAsked Then
+                                    _bolAuftragUpd = Meldung("SI-HE-18", ucMssgBoxTyp.YesNo, "", "") = vbYes
+                                End If
                             End Try
                             Exit For
                         End If
