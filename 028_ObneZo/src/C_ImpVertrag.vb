@@ -132,8 +132,10 @@ Partial Public Class C_ImpVertrag
                     ' Each header row with this Vertrag_Id updates the same IdVertragKopf
                     ' immediately. Child rows are only collected and written after all header
                     ' rows.
-                    sSQL = "UPDATE VERTRAG_KOPF SET " & Join(aFields.ToArray, ",") & " WHERE ID = " & IdVertragKopf
-                    DorlaVex.C_Data.ExecuteSQL(sSQL)
+                    If aFields.Count <> 0 Then
+                        sSQL = "UPDATE VERTRAG_KOPF SET " & Join(aFields.ToArray, ",") & " WHERE ID = " & IdVertragKopf
+                        DorlaVex.C_Data.ExecuteSQL(sSQL)
+                    End If
 
                     AddIds_List(IdVertragKopf)
 
@@ -194,7 +196,7 @@ Partial Public Class C_ImpVertrag
                                                         Case "68" : CheckTabele(arrLBData_A(2), dtME, "")
                                                     End Select
                                                 End If
-                                                arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
+                                                If UBound(arrLBData_A) >= 2 Then arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
                                             End If
                                         Next
                                         ' Quotes are doubled after joining so that the whole
@@ -247,7 +249,7 @@ Partial Public Class C_ImpVertrag
                                                         Case "68" : CheckTabele(arrLBData_A(2), dtME, "")
                                                     End Select
                                                 End If
-                                                arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
+                                                If UBound(arrLBData_A) >= 2 Then arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
                                             End If
                                         Next
                                         sValues = sValues & ",'" & Join(arrLBData, ";").Replace("'", "''") & "'"
@@ -336,7 +338,7 @@ Partial Public Class C_ImpVertrag
                                                             Case "68" : CheckTabele(arrLBData_A(2), dtME, "")
                                                         End Select
                                                     End If
-                                                    arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
+                                                    If UBound(arrLBData_A) >= 2 Then arrLBData(j) = arrLBData_A(0) & "|" & arrLBData_A(1) & "|" & arrLBData_A(2)
                                                 End If
                                             Next
                                             sValues = sValues & ",'" & Join(arrLBData, ";").Replace("'", "''") & "'"
@@ -671,8 +673,11 @@ Partial Public Class C_ImpVertrag
 
         _dsVertrag = New System.Data.DataSet
         Dim myFileStream As New System.IO.FileStream(pFileName, IO.FileMode.Open, IO.FileAccess.Read)
-        _dsVertrag.ReadXml(myFileStream)
-        myFileStream.Close()
+        Try
+            _dsVertrag.ReadXml(myFileStream)
+        Finally
+            myFileStream.Close()
+        End Try
 
     End Sub
 
