@@ -345,12 +345,12 @@ Partial Public Class C_Imp_NG_mobile
                                 C_Data.ParBindInt32("pID", ID_T_QUASATOR),
                                 C_Data.ParBindInt32("pID_ACL", C_SharedData.ID_ACL),
                                 C_Data.ParBindInt32("pID_ADR_WB", IIf(ID_ADR_WB = 0, Nothing, ID_ADR_WB)),
-                                C_Data.ParBindNVarCh("pWO1", 25, If(WO1 = "", Nothing, WO1.Replace("'", "''"))),
-                                C_Data.ParBindNVarCh("pWO2", 25, If(WO2 = "", Nothing, WO2.Replace("'", "''"))),
-                                C_Data.ParBindNVarCh("pWO3", 25, If(WO3 = "", Nothing, WO3.Replace("'", "''"))),
-                                C_Data.ParBindNVarCh("pWO4", 25, If(WO4 = "", Nothing, WO4.Replace("'", "''"))),
-                                C_Data.ParBindNVarCh("pWO5", 25, If(WO5 = "", Nothing, WO5.Replace("'", "''"))),
-                                C_Data.ParBindNVarCh("pWO6", 25, If(WO6 = "", Nothing, WO6.Replace("'", "''"))),
+                                C_Data.ParBindNVarCh("pWO1", 25, If(WO1 = "", Nothing, WO1)),
+                                C_Data.ParBindNVarCh("pWO2", 25, If(WO2 = "", Nothing, WO2)),
+                                C_Data.ParBindNVarCh("pWO3", 25, If(WO3 = "", Nothing, WO3)),
+                                C_Data.ParBindNVarCh("pWO4", 25, If(WO4 = "", Nothing, WO4)),
+                                C_Data.ParBindNVarCh("pWO5", 25, If(WO5 = "", Nothing, WO5)),
+                                C_Data.ParBindNVarCh("pWO6", 25, If(WO6 = "", Nothing, WO6)),
                                 C_Data.ParBindInt32("pID_USERS", C_SharedData.ID_User)
                             }
                             C_Data.Table(strSQL, sqlPar)
