@@ -214,6 +214,7 @@ Partial Public Class C_Imp_Steh
 
                         ' Rereads through ExistInNew to get the new row's ID into
                         ' arrIDsByRef(1).
+                        arrT_STEH_WUCHSREGION = Nothing
                         ExistInNew("T_STEH_WUCHSREGION", "", arrTxtArrays(1), arrIDsByRef(1))
                     ElseIf rsdt.Rows(0).Item("ID_ACL").ToString = "" OrElse "" & rsdt.Rows(0).Item("ID_ACL") = ID_ACL Then
                         '1)DS hat keine acl 2)DS hat die akl wie in sharedData
@@ -333,7 +334,7 @@ Partial Public Class C_Imp_Steh
                     For i = 5 To 20
 
                         ' Exit For here leaves only this loop. The error is already recorded,
-                        ' so the file is rejected after the remaining lines are read.
+                        ' and the check after the loop stops reading the file.
                         If UBound(arrTxtArrays) < i Then
                             writeErrorFile(17, i - 1)
                             Exit For
@@ -379,12 +380,14 @@ Partial Public Class C_Imp_Steh
                         End If
                     Next
 
+                    If errMessage <> "" Then Exit For
+
                     ' Field 21 is an optional quoted text stored as ZUSATZTEXT, and any field
                     ' after it rejects the line.
                     If UBound(arrTxtArrays) > 20 Then
                         strHeader = arrTxtArrays(21)
                         If Not IsMarked(strHeader) Then 'Text für die ERP-File
-                            writeErrorFile(9, 3)
+                            writeErrorFile(9, 21)
                             Exit For
                         ElseIf UBound(arrTxtArrays) > 21 Then
                             writeErrorFile(14, 20)
@@ -535,7 +538,7 @@ Partial Public Class C_Imp_Steh
                         writeErrorFile(8, 11)
                         Exit For
                     ElseIf UBound(arrTxtArrays) >= 12 AndAlso Not IsMarked(arrTxtArrays(12)) Then
-                        writeErrorFile(8, 12)
+                        writeErrorFile(9, 12)
                         Exit For
                     End If
 
@@ -583,7 +586,7 @@ Partial Public Class C_Imp_Steh
                         " VALUES (" & pIdStehProtokollKopf & ", " &
                         IIf(arrIDsByRef(1) = 0, "NULL", arrIDsByRef(1)) & ", " &
                         IIf(arrIDsByRef(3) = 0, "NULL", arrIDsByRef(3)) & ", " &
-                        CInt(arrTxtArrays(4)) & ", " &
+                        CInt(Val(arrTxtArrays(4))) & ", " &
                         Replace(arrTxtArrays(5), ",", ".") & ", " &
                         IIf(arrIDsByRef(6) = 0, "NULL", arrIDsByRef(6)) & ", " &
                         IIf(arrIDsByRef(7) = 0, "NULL", arrIDsByRef(7)) & ", " &
@@ -899,8 +902,7 @@ Partial Public Class C_Imp_Steh
 
     Private Sub writeErrorFile(ByVal err As Integer, ByVal Item As Integer)
 
-        ' Only the first error is kept. Later calls return here, which matters because several
-        ' checks leave only an inner loop while the line loop goes on.
+        ' Only the first error is kept, and later calls return here.
         If errMessage <> "" Then Exit Sub
         Dim arrTxtArrays() As String
         Dim actPos As String = ""
