@@ -1442,6 +1442,7 @@ Partial Public Class C_Imp_WFP
 
             If Mid(Value, 1, 1) = Chr(34) _
             AndAlso Mid(Value, Len(Value), 1) = Chr(34) _
+            AndAlso Len(Value) > 1 _
             Then
                 ' A fully quoted piece inside an open quoted field is appended as raw text, quotes
                 ' included, and does not close the field.
@@ -1464,14 +1465,14 @@ Partial Public Class C_Imp_WFP
                     RetArr.Add(Value)
                 End If
             ElseIf Mid(Value, 1, 1) = Chr(34) _
-            AndAlso Mid(Value, Len(Value), 1) <> Chr(34) _
+            AndAlso (Mid(Value, Len(Value), 1) <> Chr(34) OrElse (Len(Value) = 1 AndAlso Not BlnIn)) _
             Then
                 ' The first piece of a quoted field that contains commas: the opening quote is
                 ' dropped and the text is kept without left-trimming its inside. The pieces that
                 ' follow are appended with the comma restored.
                 StrTemp = Mid(LTrim(Ar(t)), 2)
                 BlnIn = True
-            ElseIf Mid(Value, 1, 1) <> Chr(34) _
+            ElseIf (Mid(Value, 1, 1) <> Chr(34) OrElse Len(Value) = 1) _
             AndAlso Mid(Value, Len(Value), 1) = Chr(34) _
             Then
                 ' The closing piece ends the field. Its last character, the closing quote, is
