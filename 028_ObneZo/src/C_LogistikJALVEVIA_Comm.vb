@@ -130,7 +130,7 @@ Public Class C_LogistikJALVEVIA_Comm
     End If
 
     Dim lst As List(Of EntityJALVEVIA.XmlFNLogistik) = Nothing
-    ' Errors in this block are caught and not rethrown, and by this point the source row has
+    ' Errors in this block are rethrown to the caller, and by this point the source row has
     ' already been deleted.
     Try
       lst = SoltaRo.C_LogistikDataJALVEVIA.ParseFromXML_Data(xDoc.ToString)
@@ -152,6 +152,7 @@ Public Class C_LogistikJALVEVIA_Comm
         jalveviaObj.CustUpadteAfterImport(jalveviaObj.ID_KOPF, "SERVICE")
       Next
     Catch ex As Exception
+      Throw
     End Try
   End Sub
 
@@ -650,9 +651,10 @@ Public Class C_LogistikJALVEVIA_Comm
         Dim FullFileName As String = path & "\" & nummer
         Try
           If System.IO.File.Exists(FullFileName) Then System.IO.File.Delete(FullFileName)
-          Dim newFile As New System.IO.FileStream(FullFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-          newFile.Write(bytes, 0, bytes.Length)
-          newFile.Close()
+          Using newFile As New System.IO.FileStream(FullFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            newFile.Write(bytes, 0, bytes.Length)
+            newFile.Close()
+          End Using
           nummer = FullFileName
           Return nummer
         Catch eX As Exception
@@ -678,7 +680,7 @@ Public Class C_LogistikJALVEVIA_Comm
         Dim nummer = DorlaVex.C_Data.Table("SELECT MAP" &
                                          " FROM TRANSPORTAUFTRAG WHERE ID = " & Id_Kopf).Rows(0)("MAP").ToString()
         If nummer = "" Then
-          result = ""
+          Return result
         End If
         Dim bytes = DorlaVex.C_Data.VarBinaryValue("SELECT MAP_FILE" &
                                                  " FROM TRANSPORTAUFTRAG WHERE ID = " & Id_Kopf)
@@ -693,9 +695,10 @@ Public Class C_LogistikJALVEVIA_Comm
             Dim FullFileName As String = path & "\" & nummer
             Try
               If System.IO.File.Exists(FullFileName) Then System.IO.File.Delete(FullFileName)
-              Dim newFile As New System.IO.FileStream(FullFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-              newFile.Write(bytes, 0, bytes.Length)
-              newFile.Close()
+              Using newFile As New System.IO.FileStream(FullFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                newFile.Write(bytes, 0, bytes.Length)
+                newFile.Close()
+              End Using
               nummer = FullFileName
               Return nummer
             Catch eX As Exception
