@@ -229,7 +229,7 @@ Partial Public Class C_Main_TreeView
                     NewNodel.HasChildren = True
                     NewNodel.Tag = "ADR_TAB"
                     Dim Node1 = tl.AppendNode(New Object() {Loc("170")}, NewNodel) 'ADRESSE()
-                    NewNodel.HasChildren = False
+                    Node1.HasChildren = False
                     Node1.Tag = "ADR_TAB_ADRESSE1"
                     Dim Node2 = tl.AppendNode(New Object() {Loc("169")}, NewNodel) 'ADRESSE(2)
                     Node2.HasChildren = False
@@ -439,7 +439,7 @@ Partial Public Class C_Main_TreeView
                         NewNode3.Tag = "GR_HAB"
 
                         NewNodel = tl.AppendNode(New Object() {Loc("586")}, NewNode3) 'HABMANAGER
-                        NewNode3.HasChildren = False
+                        NewNodel.HasChildren = True
                         NewNodel.Tag = "HAB"
 
                         NewNode4 = tl.AppendNode(New Object() {Loc("147")}, NewNodel)
@@ -447,7 +447,7 @@ Partial Public Class C_Main_TreeView
                         NewNode4.Tag = "HAB_TAB"
 
                         Dim HABLos = tl.AppendNode(New Object() {Loc("580")}, NewNode4) 'HAB-LOS
-                        NewNode4.HasChildren = False
+                        HABLos.HasChildren = False
                         HABLos.Tag = "HAB_TAB_LOS"
                         Dim HABPolter = tl.AppendNode(New Object() {Loc("581")}, NewNode4) 'HAB-POLTER
                         HABPolter.HasChildren = False
@@ -457,12 +457,12 @@ Partial Public Class C_Main_TreeView
                         ' is set.
                         If C_Optionen.GetNumber("LOSVORGABE_VERWENDEN") Then
                             NewNodel = tl.AppendNode(New Object() {Loc("2646")}, NewNode3) 'LOSVORGABE
-                            NewNode3.HasChildren = False
+                            NewNodel.HasChildren = False
                             NewNodel.Tag = "LOSVORGABE"
                         End If
 
                         NewNodel = tl.AppendNode(New Object() {Loc("1842")}, NewNode3) 'BM
-                        NewNode3.HasChildren = False
+                        NewNodel.HasChildren = False
                         NewNodel.Tag = "BM"
 
                         NewNodel = tl.AppendNode(New Object() {Loc("736")}, NewNode3)
@@ -797,12 +797,12 @@ Partial Public Class C_Main_TreeView
                 ' FREIOBJEKTE.
                 Case "GR_FREIOBJ_UND_KATALOG"
                     NewNode3 = tl.AppendNode(New Object() {Loc("978")}, NewNode)   'FREIOBJEKTE_UND_KATALOG
-                    NewNode3.HasChildren = False
+                    NewNode3.HasChildren = True
                     NewNode3.Tag = "GR_FREIOBJ_UND_KATALOG"
 
                     If C_SharedData.Lizenz("FREIOBJEKTE") > 0 Then 'Freiobjekte
                         NewNodel = tl.AppendNode(New Object() {Loc("977")}, NewNode3) 'FREIOBJEKTE
-                        NewNodel.HasChildren = False
+                        NewNodel.HasChildren = True
                         NewNodel.Tag = "FREIOBJEKTE"
 
 
