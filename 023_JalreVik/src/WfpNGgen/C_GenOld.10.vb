@@ -11,9 +11,10 @@ Partial Public Class C_GenOld
 	Public Shared Function SQLHAB(ByVal pStrSelect As String, ByVal pStrFrom As String, ByVal pStrWhere As String, ByVal pFullText As String) As String
 		' Without full-text support the search term is ignored, and only pStrWhere filters.
 		If C_SharedData.isFullTextInstalled = False Then pFullText = ""
-		' Single quotes are doubled to keep the term inside the literal. The trailing * makes it a
+		' Single quotes are doubled to keep the term inside the literal, and double quotes become
+		' spaces to keep it inside the phrase. The trailing * makes it a
 		' prefix search, so "Eiche" matches "Eiche*".
-		pFullText = Replace(pFullText, "'", "''")
+		pFullText = Replace(Replace(pFullText, "'", "''"), """", " ")
 
 		Dim ITEM_Sql As String
 		Dim PreSql As String = ""
