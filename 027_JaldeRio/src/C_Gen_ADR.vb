@@ -1039,7 +1039,7 @@ Public Class C_Gen_ADR
 
             .AddColumn(408, "T_RELTABLE3.KURZ").WithLocStringIds("4691").WithCaptionGroup(grArbLohn).WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE3 ON T_RELTABLE3.ID = ADR_ARB_LOHN.ID_T_RELTABLE3").DependsOn(351).Build()
 
-            .AddColumn(409, "T_RELTABLE4.KURZ").WithLocStringIds("4692").WithCaptionGroup(grArbLohn).WithFormat("dd.MM.yyyy").WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE4 ON T_RELTABLE4.ID = ADR_ARB_LOHN.ID_T_RELTABLE4").DependsOn(351).Build()
+            .AddColumn(409, "T_RELTABLE4.KURZ").WithLocStringIds("4692").WithCaptionGroup(grArbLohn).WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE4 ON T_RELTABLE4.ID = ADR_ARB_LOHN.ID_T_RELTABLE4").DependsOn(351).Build()
 
             .AddColumn(410, "T_RELTABLE5.KURZ").WithLocStringIds("4693").WithCaptionGroup(grArbLohn).WithJoin("LEFT JOIN T_RELTABLE T_RELTABLE5 ON T_RELTABLE5.ID = ADR_ARB_LOHN.ID_T_RELTABLE5").DependsOn(351).Build()
 
@@ -1056,27 +1056,27 @@ Public Class C_Gen_ADR
             ' GEO_POS_LAGER for 429 to 431.
             .AddColumn(420, "").WithCaptionGroup(grLager).WithJoin("LEFT JOIN ADR_LAGERPLATZ ON ADR_LAGERPLATZ.ID_ADR = ADR.ID").Build()
 
-            .AddColumn(421, "ADR_LAGERPLATZ.LAGERNAME").WithLocStringIds("2143").WithCaptionGroup(grArbLohn).DependsOn(420).Build()
+            .AddColumn(421, "ADR_LAGERPLATZ.LAGERNAME").WithLocStringIds("2143").WithCaptionGroup(grLager).DependsOn(420).Build()
 
-            .AddColumn(422, "ADR_LAGERPLATZ.ORT").WithLocStringIds("2151").WithCaptionGroup(grArbLohn).DependsOn(420).Build()
+            .AddColumn(422, "ADR_LAGERPLATZ.ORT").WithLocStringIds("2151").WithCaptionGroup(grLager).DependsOn(420).Build()
 
-            .AddColumn(423, "ADR_LAGERPLATZ.PLZ").WithLocStringIds("2145").WithCaptionGroup(grArbLohn).DependsOn(420).Build()
+            .AddColumn(423, "ADR_LAGERPLATZ.PLZ").WithLocStringIds("2145").WithCaptionGroup(grLager).DependsOn(420).Build()
 
-            .AddColumn(424, "ADR_LAGERPLATZ.STRASSE").WithLocStringIds("2144").WithCaptionGroup(grArbLohn).DependsOn(420).Build()
+            .AddColumn(424, "ADR_LAGERPLATZ.STRASSE").WithLocStringIds("2144").WithCaptionGroup(grLager).DependsOn(420).Build()
 
-            .AddColumn(425, "ADR_LAGERPLATZ.TECH_EMAIL").WithLocStringIds("2146").WithCaptionGroup(grArbLohn).DependsOn(420).Build()
+            .AddColumn(425, "ADR_LAGERPLATZ.TECH_EMAIL").WithLocStringIds("2146").WithCaptionGroup(grLager).DependsOn(420).Build()
 
-            .AddColumn(426, "T_NATIONEN_LAGER.KURZ_NATIO").WithLocStringIds("2147").WithCaptionGroup(grArbLohn).WithJoin("LEFT JOIN T_NATIONEN T_NATIONEN_LAGER ON T_NATIONEN_LAGER.ID = ADR_LAGERPLATZ.ID_T_NATIONEN").DependsOn(420).Build()
+            .AddColumn(426, "T_NATIONEN_LAGER.KURZ_NATIO").WithLocStringIds("2147").WithCaptionGroup(grLager).WithJoin("LEFT JOIN T_NATIONEN T_NATIONEN_LAGER ON T_NATIONEN_LAGER.ID = ADR_LAGERPLATZ.ID_T_NATIONEN").DependsOn(420).Build()
 
-            .AddColumn(427, "T_BUNDESLAND_LAGER.KURZ").WithLocStringIds("2148").WithCaptionGroup(grArbLohn).WithJoin("LEFT JOIN T_BUNDESLAND T_BUNDESLAND_LAGER ON T_BUNDESLAND_LAGER.ID = ADR_LAGERPLATZ.ID_T_BUNDESLAND").DependsOn(420).Build()
+            .AddColumn(427, "T_BUNDESLAND_LAGER.KURZ").WithLocStringIds("2148").WithCaptionGroup(grLager).WithJoin("LEFT JOIN T_BUNDESLAND T_BUNDESLAND_LAGER ON T_BUNDESLAND_LAGER.ID = ADR_LAGERPLATZ.ID_T_BUNDESLAND").DependsOn(420).Build()
 
-            .AddColumn(428, "dbo.GetCoordinate_Y(GEO_POS_LAGER.GEO)").WithLocStringIds("1874").WithCaptionGroup(grArbLohn).WithFormat("0f").WithJoin("LEFT JOIN GEO_POSITION GEO_POS_LAGER ON GEO_POS_LAGER.ID = ADR_LAGERPLATZ.ID_GEO_POSITION").DependsOn(420).Build()
+            .AddColumn(428, "dbo.GetCoordinate_Y(GEO_POS_LAGER.GEO)").WithLocStringIds("1874").WithCaptionGroup(grLager).WithFormat("0f").WithJoin("LEFT JOIN GEO_POSITION GEO_POS_LAGER ON GEO_POS_LAGER.ID = ADR_LAGERPLATZ.ID_GEO_POSITION").DependsOn(420).Build()
 
-            .AddColumn(429, "dbo.GetCoordinate_X(GEO_POS_LAGER.GEO)").WithLocStringIds("1875").WithCaptionGroup(grArbLohn).WithFormat("0f").DependsOn(428).Build()
+            .AddColumn(429, "dbo.GetCoordinate_X(GEO_POS_LAGER.GEO)").WithLocStringIds("1875").WithCaptionGroup(grLager).WithFormat("0f").DependsOn(428).Build()
 
-            .AddColumn(430, "dbo.GetCoordinate_Y_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds("1845").WithCaptionGroup(grArbLohn).DependsOn(428).Build()
+            .AddColumn(430, "dbo.GetCoordinate_Y_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds("1845").WithCaptionGroup(grLager).DependsOn(428).Build()
 
-            .AddColumn(431, "dbo.GetCoordinate_X_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds("1846").WithCaptionGroup(grArbLohn).DependsOn(428).Build()
+            .AddColumn(431, "dbo.GetCoordinate_X_DMS(GEO_POS_LAGER.GEO)").WithLocStringIds("1846").WithCaptionGroup(grLager).DependsOn(428).Build()
 
             .AddColumn(432, "ADR.TECH_EMAIL").WithLocStringIds("2271").WithCaptionGroup(grAdress).Build()
 
