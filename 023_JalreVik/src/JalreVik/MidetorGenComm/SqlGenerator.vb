@@ -200,7 +200,7 @@ Public Class SqlGenerator
 
 
     Private Sub AddToGroupBy(col As GenColumn)
-        If Not _useGrouping Then Return
+        If Not _useGrouping OrElse Not col.IncludeInGroupBy Then Return
 
         ' Aggregated columns resolve to "" here and stay out of GROUP BY.
         Dim groupExpr = ResolveFieldExpression(col, _useGrouping, True)
@@ -216,7 +216,7 @@ Public Class SqlGenerator
         Dim orderExpr As String
         If Not String.IsNullOrEmpty(col.OrderByExpression) Then
             orderExpr = col.OrderByExpression
-        Else
+        ElseIf col.IncludeInGroupBy Then
             ' Aggregated columns resolve to "" here, so they are ordered only when
             ' OrderByExpression is set.
             orderExpr = ResolveFieldExpression(col, _useGrouping, True)
