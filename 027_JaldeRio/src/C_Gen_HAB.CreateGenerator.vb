@@ -102,7 +102,7 @@ Partial Public Class C_Gen_HAB
         builder.AddColumn(90, "HAB_LOS_KOPF.LOSNR").WithLocStringIds("542").WithCaptionGroup(g2290).DependsOn(39).WithJoin(" LEFT JOIN HAB_LOS_KOPF  ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF ").Build()
         builder.AddColumn(92, "ADR_LOS.KURZBEZEICHNUNG").WithLocStringIds("519").WithCaptionGroup(g2290).DependsOn(90).WithJoin(" LEFT JOIN ADR ADR_LOS ON HAB_LOS_KOPF.ID_ADR_WB = ADR_LOS.ID").Build()
         builder.AddColumn(93, "USERS_LOS.KURZ").WithLocStringIds("60").WithCaptionGroup(g2290).DependsOn(90).WithJoin(" LEFT JOIN USERS USERS_LOS ON USERS_LOS.ID = HAB_LOS_KOPF.ID_USERS ").Build()
-        builder.AddColumn(94, "USERS_AND_LOS.LANG").WithLocStringIds("61").WithCaptionGroup(g2290).DependsOn(90).WithJoin(" LEFT JOIN USERS USERS_AND_LOS ON USERS_AND_LOS.ID = HAB_LOS_KOPF.ID_USERS_ANDERUNG ").Build()
+        builder.AddColumn(94, "USERS_AND_LOS.KURZ").WithLocStringIds("61").WithCaptionGroup(g2290).DependsOn(90).WithJoin(" LEFT JOIN USERS USERS_AND_LOS ON USERS_AND_LOS.ID = HAB_LOS_KOPF.ID_USERS_ANDERUNG ").Build()
         builder.AddColumn(95, "HAB_LOS_KOPF.DATUM").WithLocStringIds("62").WithFormat("dd.MM.yyyy").WithCaptionGroup(g2290).DependsOn(39).WithJoin(" LEFT JOIN HAB_LOS_KOPF  ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF ").Build()
         builder.AddColumn(96, "HAB_LOS_KOPF.DATUM_ANDERUNG").WithLocStringIds("63").WithFormat("dd.MM.yyyy").WithCaptionGroup(g2290).DependsOn(39).WithJoin(" LEFT JOIN HAB_LOS_KOPF  ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF ").Build()
         builder.AddColumn(97, "T_ZUGANGSART_LOS.KURZ").WithLocStringIds("447").WithCaptionGroup(g2290).ForceAddSuffix().DependsOn(90).WithJoin(" LEFT JOIN T_ZUGANGSART T_ZUGANGSART_LOS ON T_ZUGANGSART_LOS.ID = HAB_LOS_KOPF.ID_T_ZUGANGSART").Build()
