@@ -273,7 +273,7 @@ Namespace WfpNGgen
                 Case Is = 93
                     GetColumn = "USERS_LOS.KURZ"
                 Case Is = 94
-                    GetColumn = "USERS_AND_LOS.LANG"
+                    GetColumn = "USERS_AND_LOS.KURZ"
                 Case Is = 95
                     GetColumn = "HAB_LOS_KOPF.DATUM"
                     pstrFormatByRef = "dd.MM.yyyy"
