@@ -153,4 +153,37 @@ Public Class JaldeRioListTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AddressSearchAndNestedBracketsGiveRunnableSql()
+        Dim useNew = GetType(WfpNGgen.C_Gen).GetField("_useNewGenerator", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim before As Object = useNew.GetValue(Nothing)
+        Exec("INSERT INTO OPTIONEN (PROPERTY, NUMBER_VALUE) VALUES (N'DEMO_GENERATOR_USE', 1)")
+        DorlaVex.C_Data.CloseConnection()
+        DorlaVex.C_Data.Instance(_connStr)
+        useNew.SetValue(Nothing, LanviVo.C_Optionen.GetNumber("DEMO_GENERATOR_USE") = 1)
+        Try
+            ' The address search passes no select list; here no FROM part either.
+            Dim ids = DorlaVex.C_Data.Table(WfpNGgen.C_Gen.SQLAdr("", "", "ADR.ORT = N'Bonn'", "")).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+            Assert.Equal({1}, ids)
+            ' A token of two opening brackets right after an opening bracket.
+            Dim from As String = "", where As String = ""
+            WfpNGgen.C_Selection.MainFromWhere("ADR", from, where, 1)
+            WfpNGgen.C_Sel.KonvToSQL("(;((;12|1|Bonn;OR;9|7|Hub%;));)", "ADR", from, where)
+            Assert.Equal(2, DorlaVex.C_Data.Table("SELECT ADR.NAME FROM " & from & " WHERE " & where).Rows.Count)
+        Finally
+            useNew.SetValue(Nothing, before)
+            DorlaVex.C_Data.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceListShowsTheUserWhoLastChangedTheTimberRow()
+        Exec("INSERT INTO USERS (KURZ, NAME, UNZULASSIG) VALUES (N'EDIT', N'Editor', 0)")
+        Exec("UPDATE HAB SET ID_USERS = 1, ID_USERS_ANDERUNG = 2 WHERE ID = 1")
+        Exec("INSERT INTO RECH_KOPF (ID_ACL, NUMMER) VALUES (1, N'RE-1')")
+        Exec("INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 1)")
+        Dim row = ListRows("RECH", New List(Of Integer) From {245, 246}).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"ADMIN", "EDIT"}, row.ItemArray.OfType(Of String)().ToArray())
+    End Sub
+
 End Class
