@@ -262,7 +262,7 @@ Partial Public Class R_Angebot
         Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
         Dim h_Col, curWidth As Single
         Dim extent As SizeF
-        If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter Then
+        If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.HundredthsOfAnInch Then
             g.PageUnit = System.Drawing.GraphicsUnit.Inch
             factor = 1000 / 10
         Else
