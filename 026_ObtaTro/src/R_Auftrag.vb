@@ -263,7 +263,7 @@ Partial Public Class R_Auftrag
         Dim ctl As System.Drawing.Graphics
 
         ctl = System.Drawing.Graphics.FromHwnd(IntPtr.Zero)
-        If ReportUnit = ReportUnit.TenthsOfAMillimeter Then
+        If ReportUnit <> ReportUnit.TenthsOfAMillimeter Then
             ctl.PageUnit = System.Drawing.GraphicsUnit.Inch
             intColumnHeight = 100
         Else
