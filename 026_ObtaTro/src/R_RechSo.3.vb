@@ -369,13 +369,13 @@ Partial Public Class R_RechSo
 
         ' The column count is the widest row, ignoring description rows. Those rows span the table
         ' and are sized separately.
-        Dim newColumnWidth(tblMain.Rows.Cast(Of XRTableRow)().Where(Function(s) s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG").Select(Function(s) s.Cells.Count).Max - 1) As Single
+        Dim newColumnWidth(tblMain.Rows.Cast(Of XRTableRow)().Where(Function(s) s.Tag Is Nothing OrElse s.Tag.ToString <> "IST_WAREN_BESCHREIBUNG").Select(Function(s) s.Cells.Count).Max - 1) As Single
 
         Dim reportUnitScaleFactor As Int32
 
         Dim myGraph As System.Drawing.Graphics = System.Drawing.Graphics.FromHwnd(IntPtr.Zero)
 
-        If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter Then
+        If Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.HundredthsOfAnInch Then
             myGraph.PageUnit = System.Drawing.GraphicsUnit.Inch
             reportUnitScaleFactor = 100
         Else
