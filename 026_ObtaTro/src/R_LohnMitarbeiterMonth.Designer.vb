@@ -646,7 +646,7 @@ Partial Class R_LohnMitarbeiterMonth
         '
         'xrlPensumValue
         '
-        Me.xrlPensumValue.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[wfp_REP_ADR_SEL_cust_wfp_MonatMitarbeiter.Stellenprozent]")})
+        Me.xrlPensumValue.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[wfp_REP_ADR_SELcust_wfp_MonatMitarbeiter.Stellenprozent]")})
         Me.xrlPensumValue.Font = New DevExpress.Drawing.DXFont("Arial", 10.0!, DevExpress.Drawing.DXFontStyle.Bold)
         Me.xrlPensumValue.LocationFloat = New DevExpress.Utils.PointFloat(271.875!, 58.29166!)
         Me.xrlPensumValue.Name = "xrlPensumValue"
