@@ -144,9 +144,10 @@ Partial Public Class R_StehDM
         'XrTableCell331
         '
         Me.XrTableCell331.Borders = DevExpress.XtraPrinting.BorderSide.Left
-        Me.XrTableCell331.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[STUFE_15_STUCK]")})
+        Me.XrTableCell331.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([STUFE_15_STUCK])")})
         Me.XrTableCell331.Name = "XrTableCell331"
         Me.XrTableCell331.StylePriority.UseBorders = False
+        Me.XrTableCell331.Summary = New DevExpress.XtraReports.UI.XRSummary() With {.Running = DevExpress.XtraReports.UI.SummaryRunning.Page}
         Me.XrTableCell331.Text = "Stz"
         Me.XrTableCell331.Weight = 0.3668370869329759R
         Me.XrTableCell331.WordWrap = False
