@@ -285,7 +285,7 @@ Friend Class C_Data
     ''' <returns>null wenn min-Date oder null</returns>
     ''' <remarks></remarks>
     Public Shared Function ParBindDate(nameOfPar As String, [value] As Date?) As SqlParameter
-        Dim Par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.HasValue, CObj(value.Value), CObj(DBNull.Value)))
+        Dim Par As New SqlParameter(nameOfPar, SqlDbType.Date, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, If(value.HasValue AndAlso value.Value <> Date.MinValue, CObj(value.Value), CObj(DBNull.Value)))
         Return Par
     End Function
 
