@@ -38,7 +38,7 @@ Public Class ObtaTroTests
     <Theory>
     <InlineData("hab_Kunde.repx", "HAB")>
     <InlineData("STEH_DM_2024.repx", "STEH_DM")>
-    <InlineData("BRIRIVO_ANH_Lager.repx", "BRIRIVO_AN")>
+    <InlineData("BRIRIVO_ANH_Lager.repx", "BRIRIVO_ANH")>
     <InlineData("Unbekannt.repx", "")>
     Public Sub ReportPrefix_IsTakenFromTheTemplateName(path As String, prefix As String)
         Assert.Equal(prefix, C_ReportPrefix.GetReportPrefix(path))
