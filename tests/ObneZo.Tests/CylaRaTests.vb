@@ -158,4 +158,13 @@ Public Class CylaRaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AddressReport_PrintsThePhoneNumberInItsPhoneField()
+        Exec("INSERT INTO ADR (KURZ, FIRMA, NAME, TELEFON, TELEFAX) VALUES (N'HUBER', N'Forstbetrieb Huber', N'Huber', N'0711 123', N'0711 999')")
+
+        Dim lines As String() = Printed(CylaRa.C_Reports.Get_R_AdrDemo("", "1"))
+
+        Assert.Contains("0711 123", lines)
+    End Sub
+
 End Class
