@@ -229,12 +229,13 @@ Namespace WfpNGgen
                 ' category so that a missing invoice counts as 0 and does not turn the whole sum
                 ' NULL. The first term gets the prefix 0* when IST_KALK_AUSSCHLIESSEN is set, no
                 ' prefix for an outgoing invoice, and -1* otherwise. Each later term is joined
-                ' with + for an outgoing category and - for any other category. With category 3
+                ' with +0* when IST_KALK_AUSSCHLIESSEN is set, otherwise with + for an outgoing
+                ' category and - for any other category. With category 3
                 ' outgoing and category 5 incoming, the result is
                 ' ISNULL(RK.MENGE3*RK.PREIS_EINH3,0)-ISNULL(RK.MENGE5*RK.PREIS_EINH5,0). The term
                 ' is added even when bolMainData is false; the totals that read strSum are gated
                 ' by bolMainDataMainGesamt instead.
-                strSum = strSum & IIf(strSum = "", IIf(dtRech.Rows(iRowAdrKat)("IST_KALK_AUSSCHLIESSEN"), "0*", IIf(dtRech.Rows(iRowAdrKat)("IST_AUSGANGSRECHNUNG"), "", "-1*")), IIf(dtRech.Rows(iRowAdrKat)("IST_AUSGANGSRECHNUNG"), "+", "-")) & "ISNULL(RK.MENGE" & dtRech.Rows(iRowAdrKat)("ID") & "*RK.PREIS_EINH" & dtRech.Rows(iRowAdrKat)("ID") & ",0)"
+                strSum = strSum & IIf(strSum = "", IIf(dtRech.Rows(iRowAdrKat)("IST_KALK_AUSSCHLIESSEN"), "0*", IIf(dtRech.Rows(iRowAdrKat)("IST_AUSGANGSRECHNUNG"), "", "-1*")), IIf(dtRech.Rows(iRowAdrKat)("IST_KALK_AUSSCHLIESSEN"), "+0*", IIf(dtRech.Rows(iRowAdrKat)("IST_AUSGANGSRECHNUNG"), "+", "-"))) & "ISNULL(RK.MENGE" & dtRech.Rows(iRowAdrKat)("ID") & "*RK.PREIS_EINH" & dtRech.Rows(iRowAdrKat)("ID") & ",0)"
                 alRech.Add(New GeneratorColumn(alRech_ColumnID + dtRech.Rows(iRowAdrKat)("ID") * alAdrKat_FieldCount + 14,
                                                        If(bolMainData, strIdAdrKat & ".BRUTTOPREIS", "NULL"),
                                                        "0.00",
