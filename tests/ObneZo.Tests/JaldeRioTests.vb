@@ -27,6 +27,16 @@ Public Class JaldeRioTests
     End Sub
 
     <Fact>
+    Public Sub ColumnReferencesReplaceWholeIdsOnly()
+        Dim b As New ModuleBuilder("X", "HAB")
+        b.AddColumn(1, "HAB.KUBATUR").WithCaption("K").Build()
+        b.AddColumn(12, "HAB.MENGE").WithCaption("M").Build()
+        b.AddColumn(20, "@1 + @12").WithCaption("S").UsesColumns(1, 12).Build()
+        Dim gm As GenModule = b.Build()
+        Assert.Equal("HAB.KUBATUR + HAB.MENGE", New SqlGenerator(gm, New List(Of Integer) From {20}, False).GenerateSqlSelectPart())
+    End Sub
+
+    <Fact>
     Public Sub CustomSqlSectionReplacesAclAndUserBeforeId()
         C_ObneZoGenDLL.ID_ACL = 7
         C_ObneZoGenDLL.ID_USER = 9
@@ -124,6 +134,33 @@ Public Class JaldeRioListTests
     Public Sub InvoiceListJoinsTheFreeFieldsBeforeTheirLookups()
         Dim from As String = GenModuleRegistry.GetModule("RECH").GetFromSQL(39)
         Assert.Matches("^RECH_KOPF +INNER JOIN RECH_KOPF_FREE .* LEFT JOIN T_RELTABLE T_RELTABLE1 ON T_RELTABLE1.ID = RECH_KOPF_FREE.ID_T_RELTABLE1", from)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsInvoiceNodeListsTheNotesWithInfoGoodsLines()
+        Exec("INSERT INTO LIEFERSCHEIN (NUMMER) VALUES (N'LS-1'), (N'LS-2')")
+        Exec("INSERT INTO LIEFERSCHEIN_WAREN (ID_LIEFERSCHEIN, ID_WARENKATALOG_NUR_INFO) VALUES (1, 5), (2, NULL)")
+        Dim notes = ListRows("LFS_RECH_WAREN", New List(Of Integer) From {2})
+        Assert.Equal({"LS-1"}, notes.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SelectionOnEmptyFieldsNarrowsTheAddressList()
+        Exec("INSERT INTO ADR (KURZ, NAME, ID_ACL) VALUES (N'OHNE', N'Ohne Ort', 1)")
+        Dim gm As GenModule = GenModuleRegistry.GetModule("ADR")
+        Dim names = Function(sel As String)
+                        Dim fw = gm.GetMainFromWhere("ADR", 1)
+                        Dim q = New C_SqlSelektion(gm).ParseToSQL(sel, fw.Item1, fw.Item2)
+                        Dim dt As New DataTable
+                        Using c As New Microsoft.Data.SqlClient.SqlConnection(_connStr)
+                            Using da As New Microsoft.Data.SqlClient.SqlDataAdapter("SELECT ADR.NAME FROM " & q.Item1 & If(q.Item2 = "", "", " WHERE " & q.Item2) & " ORDER BY ADR.NAME", c)
+                                da.Fill(dt)
+                            End Using
+                        End Using
+                        Return dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+                    End Function
+        Assert.Equal({"Ohne Ort"}, names("12|9"))
+        Assert.Equal({"Huber"}, names("9|7|Hub%;12|10"))
     End Sub
 
     <Fact>
