@@ -664,7 +664,10 @@ Public Class C_BririvoBereitstellung
         If isVorlage Then
             Dim cTextInput As New CalneRio.F_InputBox
             Do
-                If Not cTextInput.Run("", CStr(If(isVorlage, loc.Item("2864"), loc.Item("2191"))), strBMNummer, "", 50) Then Return tmpID
+                If Not cTextInput.Run("", CStr(If(isVorlage, loc.Item("2864"), loc.Item("2191"))), strBMNummer, "", 50) Then
+                    cTextInput.Dispose()
+                    Return tmpID
+                End If
                 If Trim(strBMNummer) = "" Then Continue Do
                 ' A template name must be non-blank and not used by another template (IST_VORLAGE
                 ' = 1). The loop repeats until both hold, or until the user cancels, which returns
@@ -782,6 +785,7 @@ Public Class C_BririvoBereitstellung
                 Do
 
                     If Not cInput.Run("", uTxt.ValueCaption, strValue, "") Then
+                        cInput.Dispose()
                         Exit Function
                     Else
                         uTxt.Value = strValue
@@ -841,6 +845,7 @@ Public Class C_BririvoBereitstellung
 
         Dim loc As Collection = MidetorLocCore.C_Loc.LoadColString(0, "2705,2180,2179,2269")
         Dim bolOK As Boolean = True
+        Dim bolConfirmed As Boolean = False
         ' Every ID is locked and checked before anything is deleted. One blocked ID stops the
         ' whole batch.
         For i As Integer = 0 To UBound(arrIDS)
@@ -889,11 +894,12 @@ Public Class C_BririvoBereitstellung
             ' Looks only at the newest JALVEVIA file of the record. If its supply note status is not
             ' 10, or the record was already sent, the user is asked, and that answer decides for
             ' the whole batch.
-            If dt.Rows.Count > 0 Then
+            If dt.Rows.Count > 0 AndAlso Not bolConfirmed Then
                 If dt.Rows(0)("ID_T_JALVEVIA_STATUS").ToString <> "10" OrElse
                     dt.Rows(0)("DATUM_SENDEN").ToString <> "" Then
                     bolOK = LanviVo.C_MssgBox.Meldung("SI-LG-08", LanviVo.ucMssgBoxTyp.ucYesNo) = MsgBoxResult.Yes
-                    Exit For
+                    If Not bolOK Then Exit For
+                    bolConfirmed = True
                 End If
             End If
             dt = Nothing
@@ -1166,7 +1172,7 @@ Public Class C_BririvoBereitstellung
                 ' A copy rejected by the customer check (result below 1) is offered for deletion
                 ' with a confirmation.
                 If CustPrufungOnSave(newIdMeld) < 1 Then
-                    deleteBereitsMeldung(newIdMeld, True)
+                    If deleteBereitsMeldung(newIdMeld, True) Then Continue For
                 End If
 
                 CopyBereitstellung += 1
