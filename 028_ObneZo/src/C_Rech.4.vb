@@ -237,7 +237,7 @@ Partial Public Class C_Rech
                "COLUMN_NAME" & i & " = "
       If pArrListCapByref.Count >= i Then
         strSQL = strSQL &
-                 "'" & Left(pArrListCapByref.Item(i - 1).ToString.Replace("'", "''"), 25) & "'"
+                 "'" & Left(pArrListCapByref.Item(i - 1).ToString, 25).Replace("'", "''") & "'"
       Else
         strSQL = strSQL &
                  "NULL"
