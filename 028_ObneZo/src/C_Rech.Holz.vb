@@ -96,9 +96,9 @@ Partial Public Class C_Rech
                     If j = 1 Then
                         ' Quotes are doubled for the SQL literal. The text is cut to the nvarchar
                         ' length declared in @RechHolz: 300 for COL1, 150 for the rest.
-                        myCol(j) = "'" & Left(myCol(j).Replace("'", "''"), 300) & "'"
+                        myCol(j) = "'" & Left(myCol(j), 300).Replace("'", "''") & "'"
                     Else
-                        myCol(j) = "'" & Left(myCol(j).Replace("'", "''"), 150) & "'"
+                        myCol(j) = "'" & Left(myCol(j), 150).Replace("'", "''") & "'"
                     End If
 
                 Else
