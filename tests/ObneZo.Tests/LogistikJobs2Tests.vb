@@ -145,6 +145,23 @@ Public Class LogistikJobs2Tests
         Assert.Equal("0 0 0 0 0", String.Join(" ", {"BEREITSMELDUNG", "BEREITSMELDUNG_ZERT", "ANLIEFERBESTAETIGUNG", "ANLIEFERBESTAETIGUNG_ZERT", "JALVEVIA_FILE"}.Select(Function(t) DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub WoodReadyNotices_DeletedTogether_TheFirstSentAndConfirmed_TheNextWithADeliveryNoteStays()
+        For Each q In {"INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, ID_ACL_ORG, DATUM_SENDEN) VALUES (N'BM-001', 30, 0, 1, GETDATE()), (N'BM-002', 40, 0, 1, NULL)",
+                       "INSERT INTO JALVEVIA_FILE (ID_BEREITSMELDUNG) VALUES (1)",
+                       "INSERT INTO JALVEVIA_SUPPLY_INFORMATION_NOTE (ID_JALVEVIA_FILE, ID_T_JALVEVIA_STATUS) VALUES (1, N'10')",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, ID_BEREITSMELDUNG) VALUES (N'LS-001', 2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The first notice was sent, and the user answers Yes to deleting it; the second is still checked, and its
+        ' delivery note stops the batch.
+        Assert.False(Global.ObneZo.C_BririvoBereitstellung.deleteBereitsMeldung("1,2", False))
+        Dim shown = Messages()
+        Assert.Contains("SI-LG-08", shown)
+        Assert.Contains("FE-LG-16", shown)
+        Assert.Equal("BM-001,BM-002", String.Join(",", DorlaVex.C_Data.Table("SELECT NUMMER FROM BEREITSMELDUNG ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
     ''' <summary>Both notices changed together from the node's serial change: the form's field pKey chosen, its control pControl given pValue, the change run; the messages shown.</summary>
     Private Function ChangeNotices(ByVal pKey As String, ByVal pControl As String, ByVal pValue As String) As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE) VALUES (N'BM-001', 30, 0), (N'BM-002', 40, 0)")
