@@ -238,6 +238,7 @@ Public Class C_BririvoAnlieferbestatig
             Dim f As New F_InputBox
             Do
                 If f.Run("", uc.ValueCaption, _str, "", 20) = False Then
+                    f.Dispose()
                     Exit Function
                 End If
                 uc.Value = _str
@@ -296,8 +297,10 @@ Public Class C_BririvoAnlieferbestatig
                         If dt_Check.Rows.Count > 0 Then
                             If dt_Check.Rows(0)("ID_T_JALVEVIA_STATUS").ToString <> "10" _
                                 OrElse dt_Check.Rows(0)("DATUM_SENDEN").ToString <> "" Then
-                                kann = C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.YesNo) = MsgBoxResult.Yes
-                                Exit For
+                                If C_MssgBox.Meldung("SI-LG-08", ucMssgBoxTyp.YesNo) <> MsgBoxResult.Yes Then
+                                    kann = False
+                                    Exit For
+                                End If
                             End If
                         End If
                         dt_Check = Nothing
@@ -542,7 +545,7 @@ Public Class C_BririvoAnlieferbestatig
             ' The name is asked again until it is non-empty and no other template has the same
             ' NUMMER. Cancelling returns 0.
             Do
-                If f.Run("", col("2864"), strNummer, "") = False Then Exit Function
+                If f.Run("", col("2864"), strNummer, "") = False Then f.Dispose() : Exit Function
                 If Trim(strNummer) = "" Then Continue Do
                 If db.Table("SELECT COUNT(ANLIEFERBESTAETIGUNG.ID) AS CNT " &
                             " FROM ANLIEFERBESTAETIGUNG " &
@@ -592,7 +595,7 @@ Public Class C_BririvoAnlieferbestatig
         Next
         dtBririvoTableStructure = Nothing
 
-        Dim intKopf As Integer = Copy(IdSource, strNummer, 0, lFieldNames)
+        Dim intKopf As Integer = Copy(IdSource, strNummer, intNummer, lFieldNames)
         If isVorlage Then
             db.ExecuteSQL("UPDATE ANLIEFERBESTAETIGUNG SET IST_VORLAGE =1 WHERE ID=0" & intKopf)
         End If
