@@ -448,7 +448,7 @@ Partial Public Class F_Auftrag
         Dim strSQLString As String = "wfp_AUFTRAG_DOKUMENTE_INS"
         Dim cmdParameters() As Microsoft.Data.SqlClient.SqlParameter = {
                                                 C_Data.ParBindInt32("pID_AUFTRAG_KOPF", IdAuftragKopf),
-                                                C_Data.ParBindNVarCh("pDOKUMENT", 300, newFile.Name.ToString.Replace("'", "''")),
+                                                C_Data.ParBindNVarCh("pDOKUMENT", 300, newFile.Name.ToString),
                                                 C_Data.ParBindInt32("pID_USERS", C_SharedData.ID_User),
                                                 C_Data.ParBindDate("pDATUM", DateTime.Now)}
 
