@@ -68,6 +68,15 @@ Public Class CimIzJobsTests
     End Sub
 
     <Fact>
+    Public Sub Cim_Copied_GetsTheNextNumber_AndTheSourcesFields()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER, ID_ACL, VERSAND_NR) VALUES (N'CIM-007', 1, N'V-77')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF_FREE (ID_CIM_KOPF) VALUES (1)")
+        Dim id = Global.ObneZo.C_CIM.Copy(Nothing, 1)
+        Dim r = DorlaVex.C_Data.Table("SELECT NUMMER, VERSAND_NR FROM CIM_KOPF WHERE ID = " & id).Rows(0)
+        Assert.Equal("CIM-008|V-77", r("NUMMER").ToString & "|" & r("VERSAND_NR").ToString)
+    End Sub
+
+    <Fact>
     Public Sub Cim_WithoutItsWaggonType_IsRefused()
         Waggon()
         Dim shown As String = ""
