@@ -112,6 +112,17 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub NumberFormat_WithTheBranch_KeepsTheBranchNameWhole()
+        ' A branch name with an X in it: the counter goes into the format's run of X, after the name.
+        NumberFormat("LIEFERSCHEIN", "ACL-XXX")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET VERM_BEZEICH = N'Xanten' WHERE ID = 1")
+        Dim uc As New ObraBex.ucText
+        Dim gen As New Global.ObneZo.C_GenNr("LIEFERSCHEIN")
+        gen.gen(uc, 0)
+        Assert.Equal("Xanten-001", uc.Value)
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNotice_New_SavedWithItsNumber_ThenChanged()
         NumberFormat("LOGBER", "BM-XXX")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
