@@ -122,6 +122,37 @@ Public Class LogistikJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub TransportOrdersDeliveryNotesDeliveryConfirmations_TheFirstSent_TheNextStillCheckedAfterTheYes()
+        ' Of each kind, the first was sent (its exchange record says so) and a later document refers to the second:
+        ' the user's Yes to deleting the sent one leaves the second's check standing, so neither is deleted.
+        For Each q In {"INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, IST_VORLAGE, DATUM_SENDEN) VALUES (N'TA-001', 25, 0, GETDATE())",
+                       "INSERT INTO TRANSPORTAUFTRAG (NUMMER, MENGE, IST_VORLAGE) VALUES (N'TA-002', 25, 0)",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, IST_VORLAGE, DATUM_SENDEN) VALUES (N'LS-001', 25, 0, GETDATE())",
+                       "INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, ID_TRANSPORTAUFTRAG, IST_VORLAGE) VALUES (N'LS-002', 25, 2, 0)",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, IST_VORLAGE, DATUM_SENDEN) VALUES (N'DC-001', 0, GETDATE())",
+                       "INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, IST_VORLAGE) VALUES (N'DC-002', 0)",
+                       "INSERT INTO ANNAHMESCHEIN (NUMMER, MENGE, ID_LIEFERSCHEIN, ID_ANLIEFERBESTAETIGUNG, IST_VORLAGE) VALUES (N'AN-001', 25, 2, 2, 0)",
+                       "INSERT INTO JALVEVIA_FILE (ID_TRANSPORTAUFTRAG) VALUES (1)", "INSERT INTO JALVEVIA_TRANSPORT_ORDER (ID_JALVEVIA_FILE, ID_T_JALVEVIA_STATUS) VALUES (1, N'10')",
+                       "INSERT INTO JALVEVIA_FILE (ID_LIEFERSCHEIN) VALUES (1)", "INSERT INTO JALVEVIA_TRANSPORT_DELIVERY_NOTE (ID_JALVEVIA_FILE, ID_T_JALVEVIA_STATUS) VALUES (2, 10)",
+                       "INSERT INTO JALVEVIA_FILE (ID_ANLIEFERBESTAETIGUNG) VALUES (1)", "INSERT INTO JALVEVIA_DELIVERY_CONFIRMATION (ID_JALVEVIA_FILE, ID_T_JALVEVIA_STATUS) VALUES (3, N'10')"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            For Each n In {"TRANS_AUF", "LIEFERSCHEIN", "ANLIEFERBESTAETIGUNG"}
+                Assert.False(Global.ObneZo.C_Main_TreeView.tsb_Loschen(Nothing, n, "1,2"), n)
+                Dim shown = Messages()
+                Assert.True(shown.Contains("SI-LG-08") AndAlso shown.Contains("FE-LG-16"), n & ": " & shown)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        For Each t In {"TRANSPORTAUFTRAG", "LIEFERSCHEIN", "ANLIEFERBESTAETIGUNG"}
+            Assert.Equal(t & " 2", t & " " & DorlaVex.C_Data.Table("SELECT COUNT(*) FROM " & t).Rows(0)(0).ToString)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNoticeAndDeliveryConfirmation_DeletedFromTheirNodes_WithTheirOwnRows()
         For Each q In {"INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, ID_ACL_ORG) VALUES (N'BM-001', 30, 0, 1)",
                        "INSERT INTO BEREITSMELDUNG_ZERT (ID_BEREITSMELDUNG, PROZENT) VALUES (1, 100)",
