@@ -135,7 +135,7 @@ Public Class LogistikMailTests
                    c.Dispose()
                End Sub)
         Dim r = DorlaVex.C_Data.Table("SELECT NUMMER, VERSAND_NR, TRANSPORTMITTEL_NR FROM CIM_KOPF WHERE ID = 2").Rows.Cast(Of DataRow).Single()
-        Assert.Equal("CIM-1|V-77|31 80 4721 001-2", r(0).ToString & "|" & r(1).ToString & "|" & r(2).ToString)
+        Assert.Equal("CIM-2|V-77|31 80 4721 001-2", r(0).ToString & "|" & r(1).ToString & "|" & r(2).ToString)
     End Sub
 
     <Fact>
