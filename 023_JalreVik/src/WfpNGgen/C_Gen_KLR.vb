@@ -311,11 +311,11 @@ Public Class C_Gen_KLR
 
             Case 24
 
-                GetColumn = "MONTH(ZEIT_ERFASSUNG.DATUM_BUCHUNG)"
+                GetColumn = "MONTH(KLR.DATUM_BUCHUNG)"
                 pstrFormatByRef = "0"
             Case 25
 
-                GetColumn = "YEAR(ZEIT_ERFASSUNG.DATUM_BUCHUNG)"
+                GetColumn = "YEAR(KLR.DATUM_BUCHUNG)"
                 pstrFormatByRef = "0x"
             Case 26
 
