@@ -23,6 +23,18 @@ Imports JaldeRio
 ''' Menü Kopfdaten u. Ribbon behandeln
 Public Class C_Menu
 
+    ''' Disposes the items of a sub-menu that is filled at run time, before it is filled again, so the
+    ''' old items do not stay registered with the bar manager. Each handler given is removed first.
+    Public Shared Sub DisposeItems(links As BarItemLinkCollection, ParamArray handlers() As ItemClickEventHandler)
+        For k As Integer = links.Count - 1 To 0 Step -1
+            Dim oldItem As BarItem = links(k).Item
+            For Each handler As ItemClickEventHandler In handlers
+                RemoveHandler oldItem.ItemClick, handler
+            Next
+            oldItem.Dispose()
+        Next
+    End Sub
+
     ''' entfernt eigene od. benutzerdef. Ribbon-Groups 
     Public Shared Sub RemoveCustomGroups(rc As DevExpress.XtraBars.Ribbon.RibbonControl)
         ' Pages are never removed here, so a forward loop over them stays valid.

@@ -300,11 +300,7 @@ Partial Public Class F_A_T_QUASATOR
         ' model can be picked below.
         If oldID_Model = -1 Then ID_Model = 0
 
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
         '### Standart---------------------------------------------------------------------

@@ -8,10 +8,7 @@ Partial Public Class F_Adr_JALVEVIAVersandprofile
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private Sub InitModelle_Versand()
-        For k As Integer = bsiModel_Versand.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Versand.ItemLinks(k).Item
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(bsiModel_Versand.ItemLinks)
 
         bsiModel_Versand.ItemLinks.Clear()
         ' The first entry has an empty Tag and Name "0". It stands for no template, and choosing

@@ -24,11 +24,7 @@ Partial Public Class F_EUDR
     Private Sub InitReportsList()
         Dim bolActiveExists As Boolean
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf RepTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -92,11 +88,7 @@ Partial Public Class F_EUDR
 
 
 #Region "Gleiche Items Popupmenu als Report"
-        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(pmReport.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReport.ItemLinks.Clear()
         ' The handler is removed first so repeated calls never attach it twice. It is added back

@@ -344,11 +344,7 @@ Public Class F_ExportCsv
 
         'Bar-Subitem reinigen {bsiModelle}
 
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
 

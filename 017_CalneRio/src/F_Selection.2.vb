@@ -162,11 +162,7 @@ Partial Public Class F_Selection
         Dim j As Integer
         Dim barButtonItem1 As BarButtonItem
 
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
 

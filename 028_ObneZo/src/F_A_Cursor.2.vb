@@ -46,11 +46,7 @@ Partial Public Class F_A_Cursor
     End Function
     Private Sub LoadModelle(ByVal pIdModel As String)
         ' now create the Models
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
         Dim bbi As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem(rcMain.Manager, ColString.Item("214"))

@@ -31,11 +31,7 @@ Partial Public Class F_Angebot
         bbiAusdruckProbe.Tag = bsiRepTemplate.Tag
     End Sub
     Private Sub InitReportsList()
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
         Dim bolStdRepAdd As Boolean = True
@@ -121,11 +117,7 @@ Partial Public Class F_Angebot
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
 
 
-        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportPreview.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReportPreview.ItemLinks.Clear()
         ' The handler is removed first so repeated calls do not stack it. It is added back only

@@ -55,11 +55,7 @@ Partial Public Class F_Auftrag
         Dim ExistDefaultPrintTemplate As Boolean = True
 
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf RepTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -139,11 +135,7 @@ Partial Public Class F_Auftrag
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
         '------------ report
-        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReport.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReport.ItemLinks.Clear()
 

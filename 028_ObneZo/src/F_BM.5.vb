@@ -277,11 +277,7 @@ Partial Public Class F_BM
     ''' cleared first, so repeated calls do not stack entries.
     ''' </summary>
     Private Sub InitSpediteurReportList()
-        For k As Integer = bsiRepSpediteurTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepSpediteurTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Me.SpediteurRepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepSpediteurTemplate.ItemLinks, AddressOf Me.SpediteurRepTemplate_Changed)
 
         bsiRepSpediteurTemplate.ItemLinks.Clear()
 
@@ -358,11 +354,7 @@ Partial Public Class F_BM
                     If(bsiRepSpediteurTemplate.ItemLinks.Count > 1, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
 
 
-        For k As Integer = pmReportSpediteur.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportSpediteur.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Me.bbiRepSpediteurPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportSpediteur.ItemLinks, AddressOf Me.bbiRepSpediteurPreview_ItemClick)
 
         pmReportSpediteur.ItemLinks.Clear()
         ' The handler is removed before it may be re-added below. This keeps repeated

@@ -15,11 +15,7 @@ Partial Public Class F_BM
     ''' </summary>
     Private Sub InitKundeReportsList()
 
-        For k As Integer = bsiRepKundeTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepKundeTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KundeRepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepKundeTemplate.ItemLinks, AddressOf KundeRepTemplate_Changed)
 
         bsiRepKundeTemplate.ItemLinks.Clear()
 
@@ -88,11 +84,7 @@ Partial Public Class F_BM
                                               DevExpress.XtraBars.BarItemVisibility.Never)
 
         ' Popup PreView / Template-Auswahl
-        For k As Integer = pmReportKunde.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportKunde.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepKundePreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportKunde.ItemLinks, AddressOf bbiRepKundePreview_ItemClick)
 
         pmReportKunde.ItemLinks.Clear()
         RemoveHandler bbiReportKundePreview.ItemClick, AddressOf bbiRepKundePreview_ItemClick

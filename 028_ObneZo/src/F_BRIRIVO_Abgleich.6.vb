@@ -187,11 +187,7 @@ Partial Public Class F_BRIRIVO_Abgleich
         If oldID_Model = -1 Then
             ID_Model = 0
         End If
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
 

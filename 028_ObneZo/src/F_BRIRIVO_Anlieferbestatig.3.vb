@@ -13,11 +13,7 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
         Dim bLaoded As Boolean
 
         'MENÜLISTE LEEREN
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf RepTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -91,11 +87,7 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
         '-- REPORTSLISTE / POPUP-MENÜ LEEREN
-        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReport.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReport.ItemLinks.Clear()
         ' Drop the handler first, since it is re-added below in the single-template case;

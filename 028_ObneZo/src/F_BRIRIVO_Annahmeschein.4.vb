@@ -65,11 +65,7 @@ Partial Public Class F_BRIRIVO_Annahmeschein
     ''' BRIRIVO_ANH_*.repx in the template folder. If the folder is missing, the menu stays empty.
     ''' </summary>
     Private Sub InitReportsList()
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf RepTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -129,11 +125,7 @@ Partial Public Class F_BRIRIVO_Annahmeschein
             bsiRepTemplate.Visibility = BarItemVisibility.Never
         End If
 
-        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReport.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReport.ItemLinks.Clear()
         ' This method runs again after every preview, so the handler is removed first to avoid

@@ -7,11 +7,7 @@ Partial Public Class F_BRIRIVO_BM
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private Sub InitReportsList()
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf RepTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
         Dim strReportPath As String = C_BririvoBereitstellung.ReportTemplateBM(ID_BereitsMeldung)
@@ -68,11 +64,7 @@ Partial Public Class F_BRIRIVO_BM
         ' The chooser is shown only when there is more than one template to pick from.
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
-        For k As Integer = pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReport.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReport.ItemLinks.Clear()
         ' Removed first so repeated calls never attach the click handler twice; with several

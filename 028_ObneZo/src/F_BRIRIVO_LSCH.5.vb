@@ -57,11 +57,7 @@ Partial Public Class F_BRIRIVO_LSCH
     End Sub
 
     Private Sub InitReportsList()
-        For k As Integer = Me.bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Me.RepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.bsiRepTemplate.ItemLinks, AddressOf Me.RepTemplate_Changed)
 
         Me.bsiRepTemplate.ItemLinks.Clear()
         Dim lngChangeTo As String = ""
@@ -125,11 +121,7 @@ Partial Public Class F_BRIRIVO_LSCH
         Me.bsiRepTemplate.Visibility = If(Me.bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
 
-        For k As Integer = Me.pmReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.pmReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Me.bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.pmReport.ItemLinks, AddressOf Me.bbiRepPreview_ItemClick)
 
         Me.pmReport.ItemLinks.Clear()
 

@@ -78,11 +78,7 @@ Partial Public Class F_BRIRIVO_LSCH
         End If
     End Sub
     Private Sub LoadCursorModelle()
-        For k As Integer = bsiCursorSteuerung.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiCursorSteuerung.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiCursorSteuerung.ItemLinks, AddressOf Model_Changed)
 
         bsiCursorSteuerung.ItemLinks.Clear()
         Dim strMODEL_DefID As String = ""

@@ -24,11 +24,7 @@ Partial Public Class F_BRIRIVO_TA
     Private Sub InitReportsList()
         Dim bolReportFound = False
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
         Dim sReportFile = C_BririvoTransport.ReportTemplateTransport(IdTranspAuftrag)
@@ -87,11 +83,7 @@ Partial Public Class F_BRIRIVO_TA
         ' The submenu is hidden when there is at most one template to choose.
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
-        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportPreview.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReportPreview.ItemLinks.Clear()
         ' The handler is removed before it may be added again at the end, so repeated calls never

@@ -168,11 +168,7 @@ Partial Public Class F_BRIRIVO_TA_Assistant
 #Region "Modelle laden"
 
     Private Sub InitModelle_Spalten(strRelation As String)
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
 
@@ -203,11 +199,7 @@ Partial Public Class F_BRIRIVO_TA_Assistant
     End Sub
     Private Sub InitModelle_Selektion(strRelation As String, SelektionWhere As String)
 
-        For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Selektion.ItemLinks, AddressOf Selection_Changed)
 
         bsiModel_Selektion.ItemLinks.Clear()
         Dim rsButton As New BarButtonItem(rcMain.Manager, ColString("215")) 'Modellverwaltung

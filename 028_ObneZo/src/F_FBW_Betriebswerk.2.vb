@@ -209,18 +209,10 @@ Partial Public Class F_FBW_Betriebswerk
         Dim pCatMethode = "FBW"
         Dim strRepTemp As String = ""
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
-        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportPreview.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReportPreview.ItemLinks.Clear()
 

@@ -163,13 +163,7 @@ Partial Public Class F_HAB
         ' down.
         If oldID_Model = -1 Then ID_Model = 0
 
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_ChangedLos
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changedpolter
-            RemoveHandler oldItem.ItemClick, AddressOf Model_ChangedHabdaten
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_ChangedLos, AddressOf Model_Changedpolter, AddressOf Model_ChangedHabdaten)
 
         bsiModel_Spalten.ItemLinks.Clear()
 

@@ -194,11 +194,7 @@ Partial Public Class F_HAB
         Dim FullPathList As List(Of FileInfo)
         Dim item1 As DevExpress.XtraBars.BarItem
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf ReportHabTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 

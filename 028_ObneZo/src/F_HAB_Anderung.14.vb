@@ -181,11 +181,7 @@ Partial Public Class F_HAB_Anderung
         End If
         ' The function returns True only when ID_MODELS is found among the loaded models.
         InitModelle = False
-        For k As Integer = Me.bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         Me.bsiModelle.ItemLinks.Clear()
 

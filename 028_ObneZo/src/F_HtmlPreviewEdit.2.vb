@@ -122,11 +122,7 @@ Partial Public Class F_HtmlPreviewEdit
         End If
 
         ' The items are recreated on every call, so links are cleared first to avoid duplicates.
-        For k As Integer = bsiModell.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModell.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf OnKonfigModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModell.ItemLinks, AddressOf OnKonfigModel_Changed)
 
         bsiModell.ItemLinks.Clear()
 

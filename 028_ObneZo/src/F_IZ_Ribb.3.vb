@@ -130,11 +130,7 @@ Partial Public Class F_IZ_Ribb
         Return strID
     End Function
     Private Sub InitKombiModelle(ByVal strRelation As String)
-        For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiKombiModell.ItemLinks, AddressOf KombiModel_Changed)
 
         bsiKombiModell.ItemLinks.Clear()
         Dim bbiItem As BarButtonItem = New BarButtonItem(rcMain.Manager, ColString("214"))

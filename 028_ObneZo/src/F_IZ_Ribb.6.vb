@@ -152,11 +152,7 @@ Partial Public Class F_IZ_Ribb
     End Sub
 
     Private Sub InitModelle_Spalten(ByVal strRelation As String)
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
 
@@ -184,11 +180,7 @@ Partial Public Class F_IZ_Ribb
     End Sub
 
     Private Sub InitModelle_Selektion(ByVal strRelation As String, ByVal SelektionWhere As String)
-        For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Selektion.ItemLinks, AddressOf Selection_Changed)
 
         bsiModel_Selektion.ItemLinks.Clear()
 
@@ -225,11 +217,7 @@ Partial Public Class F_IZ_Ribb
 
     Private Sub InitZwischenSumme()
         bsiZwischenSumme.Caption = ColString.Item("1460") 'Zwischensumme
-        For k As Integer = bsiZwischenSumme.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiZwischenSumme.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ZwischenSumme_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiZwischenSumme.ItemLinks, AddressOf ZwischenSumme_Changed)
 
         bsiZwischenSumme.ItemLinks.Clear()
 

@@ -26,11 +26,7 @@ Partial Public Class F_Imp_HAB
             pIdModel = 0
         End If
 
-        For k As Integer = pBsiModelSpaltenByRef.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pBsiModelSpaltenByRef.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_ChangedHabdaten
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pBsiModelSpaltenByRef.ItemLinks, AddressOf Model_ChangedHabdaten)
 
         pBsiModelSpaltenByRef.ItemLinks.Clear()
 

@@ -125,11 +125,7 @@ Partial Public Class F_Imp_Kopf_JALVEVIA
     End Sub
     Private Sub InitModelle(ByVal pIdModels As Integer)
         ' ===== Löschen der verfügbaren Items in dem BarSubMenü
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         DirectCast(bsiModelle, BarCustomContainerItem).ItemLinks.Clear()
 

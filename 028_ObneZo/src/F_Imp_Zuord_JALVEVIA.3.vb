@@ -287,11 +287,7 @@ Partial Public Class F_Imp_Zuord_JALVEVIA
 
         'Vorsorglich die gesamte MODELLE - Leiste löschen
         '-----------------------------------------------
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
 

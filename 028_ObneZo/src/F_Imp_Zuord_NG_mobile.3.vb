@@ -195,11 +195,7 @@ Partial Public Class F_Imp_Zuord_NG_mobile
     ''' ID_MODELS = 0.
     ''' </summary>
     Private Sub InitModelle(ByVal pIdModels As Integer)
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
         Dim colText As Collection = WfpLocCore.C_Loc.LoadColString(0, "214", "")

@@ -296,11 +296,7 @@ Partial Public Class F_Imp_Zuord_WFP
     ''' select.
     ''' </summary>
     Private Sub InitModelle(ID_MODELS As Integer)
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
         Dim mBbiAll As DevExpress.XtraBars.BarButtonItem

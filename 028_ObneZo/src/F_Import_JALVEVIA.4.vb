@@ -278,11 +278,7 @@ Mit <Abbrechen> wird die Liste übersprungen.$", ucMssgBoxTyp.Ja_Nein_Abbrechen,
     End Sub
 
     Private Sub InitModelle(pIdModels As Integer)
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
         ' The first entry has ID 0 and an empty model. It is the fallback selection when pIdModels

@@ -19,11 +19,7 @@ Partial Public Class F_Import_JALVEVIA
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private Sub InitKopfModelle(ByVal pIdModels As Integer)
-        For k As Integer = bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKopfModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiKopfModelle.ItemLinks, AddressOf KopfModel_Changed)
 
         bsiKopfModelle.ItemLinks.Clear()
         Dim buttonModelle = New DevExpress.XtraBars.BarButtonItem(rcMain.Manager, CStr(ColString("214")))

@@ -8,11 +8,7 @@ Partial Public Class F_Import_WFP
 
 
         ' Clearing first keeps repeated calls from stacking duplicate menu entries.
-        For k As Integer = Me.bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiKopfModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.bsiKopfModelle.ItemLinks, AddressOf KopfModel_Changed)
 
         Me.bsiKopfModelle.ItemLinks.Clear()
         ' This blank entry (Tag "", Name "0") comes first, and lnk keeps pointing at it when no

@@ -284,11 +284,7 @@ vonhier:
     ''' otherwise that entry stays selected.
     ''' </summary>
     Private Sub InitModelle(pIdModels As Integer)
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
 
@@ -346,11 +342,7 @@ vonhier:
     ''' Same scheme as InitModelle, here for the header mapping models.
     ''' </summary>
     Private Sub InitKopfModelle(pIdModels As Integer)
-        For k As Integer = bsiKopfModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKopfModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KopfModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiKopfModelle.ItemLinks, AddressOf KopfModel_Changed)
 
         bsiKopfModelle.ItemLinks.Clear()
 

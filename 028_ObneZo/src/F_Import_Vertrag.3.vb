@@ -132,11 +132,7 @@ Partial Public Class F_Import_Vertrag
             If dt.Rows.Count > 0 Then pIdModels = CInt(dt.Rows(0).Item(0))
             dt = Nothing
         End If
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
 

@@ -269,11 +269,7 @@ EndOfProg:
     ''' IMPORT_IMPORTWFP. If pIdModels matches no row, the ID 0 entry stays selected.
     ''' </summary>
     Private Sub InitModelle(pIdModels As Integer)
-        For k As Integer = Me.bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         Me.bsiModelle.ItemLinks.Clear()
         Dim barItem As BarButtonItem = New BarButtonItem(Me.rcMain.Manager, CStr(Me.ColString.Item("214")))

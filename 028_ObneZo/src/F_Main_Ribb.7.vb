@@ -71,11 +71,7 @@ Partial Public Class F_Main_Ribb
     Private Sub ModifyReportsList()
         ' The menu is cleared before the empty-key exit so no reports from the previous node
         ' remain.
-        For k As Integer = pmDxReport.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmDxReport.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiReport_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmDxReport.ItemLinks, AddressOf bbiReport_ItemClick)
 
         pmDxReport.ItemLinks.Clear()
         If tlSelNodeKey() = "" Then Exit Sub
@@ -299,11 +295,7 @@ Partial Public Class F_Main_Ribb
     End Function
 
     Private Sub InitModelle_Spalten(ByVal strRelation As String)
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
         ' All HAB combination views share the column models saved for VIEW_HAB.

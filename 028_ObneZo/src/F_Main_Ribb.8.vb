@@ -37,11 +37,7 @@ Partial Public Class F_Main_Ribb
         End If
 
         ' Cleared first so repeated calls do not add duplicate entries.
-        For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiKombiModell.ItemLinks, AddressOf KombiModel_Changed)
 
         bsiKombiModell.ItemLinks.Clear()
         'erste Zeile steht für Reset der Modelsteuerung

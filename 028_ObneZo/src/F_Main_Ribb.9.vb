@@ -91,11 +91,7 @@ Partial Public Class F_Main_Ribb
     End Sub
     Private Sub InitModelle_Selektion(ByVal strRelation As String, ByVal SelektionWhere As String)
         '--------------------------------------------------- Selektionsmodelle abfragen
-        For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Selektion.ItemLinks, AddressOf Selection_Changed)
 
         bsiModel_Selektion.ItemLinks.Clear()
 

@@ -57,11 +57,7 @@ Partial Public Class F_OBRINO_AppConfig
         ' The entry with Name 0 comes first and is the default when no row matches ID_Config.
         bsiConfig.Name = 0
 
-        For k As Integer = bsiConfig.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiConfig.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Configuration_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiConfig.ItemLinks, AddressOf Configuration_Changed)
 
         bsiConfig.ItemLinks.Clear()
         Dim bb As New BarButtonItem(rcData.Manager, colText("214"))

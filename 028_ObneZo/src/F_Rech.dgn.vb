@@ -124,11 +124,7 @@ Partial Public Class F_Rech
     Private Sub InitReportsLieferscheinList()
 
         Dim GridSet = True
-        For k As Integer = bsiRepLieferTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepLieferTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf LieferscheinRepTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepLieferTemplate.ItemLinks, AddressOf LieferscheinRepTemplate_Changed)
 
         bsiRepLieferTemplate.ItemLinks.Clear()
 
@@ -194,11 +190,7 @@ Partial Public Class F_Rech
 
         ' The submenu is shown only when there is a real choice.
         bsiRepLieferTemplate.Visibility = If(bsiRepLieferTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
-        For k As Integer = pmReportLiefer.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportLiefer.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepLieferPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportLiefer.ItemLinks, AddressOf bbiRepLieferPreview_ItemClick)
 
         pmReportLiefer.ItemLinks.Clear()
 
@@ -243,11 +235,7 @@ Partial Public Class F_Rech
 
     Private Sub InitReportsList()
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 
@@ -324,11 +312,7 @@ Partial Public Class F_Rech
 
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, BarItemVisibility.Always, BarItemVisibility.Never)
 
-        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportPreview.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReportPreview.ItemLinks.Clear()
 

@@ -7,10 +7,7 @@ Partial Public Class F_RechJournal
     ''' </summary>
     Private Sub InitSepaXSDList()
         Dim strSelected As String = bsiSepaXSD.Name
-        For k As Integer = bsiSepaXSD.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiSepaXSD.ItemLinks(k).Item
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiSepaXSD.ItemLinks)
 
         bsiSepaXSD.ItemLinks.Clear()
         For Each strXsd As String In {"pain.008.001.02.xsd", "pain.008.001.08.xsd", "pain.008.002.02.xsd", "pain.008.001.02_GBIC_3.xsd", "pain.008.001.08_GBIC_5.xsd",

@@ -21,11 +21,7 @@ Partial Public Class F_Rech_AutomAbrech
 
     Private Sub InitReportsList(ID_T_KAT_ADR As Integer)
 
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 

@@ -568,11 +568,7 @@ Partial Public Class F_Rech_AutomAbrech
       Dim dtModels As DataTable = C_Data.Table(C_Uni.StandardModel("AUTOM_RECH_GROUP"))
       If dtModels.Rows.Count > 0 Then ID_MODELS = CInt("0" & dtModels.Rows(0)(0).ToString)
     End If
-    For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-      Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-      RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-      oldItem.Dispose()
-    Next
+    CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
     bsiModelle.ItemLinks.Clear()
     Dim boiDefault As New BarButtonItem(rcRechWaren.Manager, C_Loc.LoadColString(0, "214", "")("214"))

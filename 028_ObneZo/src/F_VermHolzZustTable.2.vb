@@ -173,11 +173,7 @@ Partial Public Class F_VermHolzZustTable
 
         Private Sub InitKombiModelle(ByVal strRelation As String)
 
-            For k As Integer = bsiKombiModell.ItemLinks.Count - 1 To 0 Step -1
-                Dim oldItem As DevExpress.XtraBars.BarItem = bsiKombiModell.ItemLinks(k).Item
-                RemoveHandler oldItem.ItemClick, AddressOf KombiModel_Changed
-                oldItem.Dispose()
-            Next
+            CalneRio.C_Menu.DisposeItems(bsiKombiModell.ItemLinks, AddressOf KombiModel_Changed)
 
             bsiKombiModell.ItemLinks.Clear()
             'Keine Modelle
@@ -366,11 +362,7 @@ Partial Public Class F_VermHolzZustTable
 #Region "Modell Spalten"
         Private Sub InitModelle_Spalten(ByVal strRelation As String)
 
-            For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-                Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-                RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-                oldItem.Dispose()
-            Next
+            CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf Model_Changed)
 
             bsiModel_Spalten.ItemLinks.Clear()
 
@@ -406,11 +398,7 @@ Partial Public Class F_VermHolzZustTable
 #Region "Modell Mengensteuerung"
         Private Sub InitModelle_Selektion(ByVal strRelation As String, ByVal SelektionWhere As String)
             'Selection 
-            For k As Integer = bsiModel_Selektion.ItemLinks.Count - 1 To 0 Step -1
-                Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Selektion.ItemLinks(k).Item
-                RemoveHandler oldItem.ItemClick, AddressOf Selection_Changed
-                oldItem.Dispose()
-            Next
+            CalneRio.C_Menu.DisposeItems(bsiModel_Selektion.ItemLinks, AddressOf Selection_Changed)
 
             bsiModel_Selektion.ItemLinks.Clear()
 

@@ -14,11 +14,7 @@ Partial Public Class F_VermHolzZustTable
 
     Private Sub InitZwischenSumme()
         bsiZwischenSumme.Caption = CStr(ColString("1460"))
-        For k As Integer = bsiZwischenSumme.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiZwischenSumme.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ZwischenSumme_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiZwischenSumme.ItemLinks, AddressOf ZwischenSumme_Changed)
 
         bsiZwischenSumme.ItemLinks.Clear()
         ' The tag holds the subtotal level as a count of columns. An empty tag gives CInt("0") =

@@ -250,11 +250,7 @@ Partial Public Class F_Vertrag
     End Sub
 
     Private Sub InitReportsList()
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf DruckTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf DruckTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
         Dim ddd = ""
@@ -317,11 +313,7 @@ Partial Public Class F_Vertrag
         ' The template sub-menu is shown only when there is more than one choice.
         bsiRepTemplate.Visibility = If(bsiRepTemplate.ItemLinks.Count > 1, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
 
-        For k As Integer = pmReportPreview.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = pmReportPreview.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf bbiRepPreview_ItemClick
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(pmReportPreview.ItemLinks, AddressOf bbiRepPreview_ItemClick)
 
         pmReportPreview.ItemLinks.Clear()
         ' The handler is removed before it may be added again below, so repeated calls do not

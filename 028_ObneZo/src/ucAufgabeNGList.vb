@@ -386,11 +386,7 @@ Public Class ucAufgabeNGList
                                 pLookup As List(Of AufgabeNGLookupItem),
                                 pHandler As DevExpress.XtraBars.ItemClickEventHandler)
 
-    For k As Integer = pSubItem.ItemLinks.Count - 1 To 0 Step -1
-      Dim oldItem As DevExpress.XtraBars.BarItem = pSubItem.ItemLinks(k).Item
-      RemoveHandler oldItem.ItemClick, pHandler
-      oldItem.Dispose()
-    Next
+    CalneRio.C_Menu.DisposeItems(pSubItem.ItemLinks, pHandler)
 
     pSubItem.ItemLinks.Clear()
     ' Entries marked Unzulassig are left out, so a task that still carries such a value shows no

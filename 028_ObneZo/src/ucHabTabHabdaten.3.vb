@@ -520,11 +520,7 @@ Partial Public Class ucHabTabHabdaten
 #Region "Dokumente/Druck"
 
     Private Sub ModifyReportsList()
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf ReportHabTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 

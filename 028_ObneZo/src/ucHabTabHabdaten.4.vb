@@ -59,11 +59,7 @@ Partial Public Class ucHabTabHabdaten
         If oldID_Model = -1 Then
             ID_Model = 0
         End If
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ModelColumn_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf ModelColumn_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
         ' The standard entry is always the first link and has ID 0. The fallback at index 0 relies

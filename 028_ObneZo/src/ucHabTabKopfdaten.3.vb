@@ -382,11 +382,7 @@ Partial Public Class ucHabTabKopfdaten
 
     Private Sub ModifyReportsList()
         Dim strStdTemplate As String
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf ReportHabTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
 

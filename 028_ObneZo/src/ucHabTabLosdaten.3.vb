@@ -387,11 +387,7 @@ Err_:
         End If
 
         'ohne Model
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ModelColumn_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf ModelColumn_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
         Dim itmLink As BarButtonItem

@@ -25,11 +25,7 @@ Partial Public Class ucHabTabLosdaten
         Dim lFiles() As FileInfo
         Dim lFiles2() As FileInfo
         Dim lJoin As List(Of FileInfo)
-        For k As Integer = bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiRepTemplate.ItemLinks, AddressOf ReportHabTemplate_Changed)
 
         bsiRepTemplate.ItemLinks.Clear()
         Dim Dpfad As String = C_Optionen.GetText("PFAD_HAB_VORLAGEN")

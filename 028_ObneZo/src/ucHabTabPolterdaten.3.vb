@@ -433,11 +433,7 @@ Partial Public Class ucHabTabPolterdaten
         Dim vorlagenPfad As String
 
         'Die Liste der Reports neu aufbauen
-        For k As Integer = Me.bsiRepTemplate.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = Me.bsiRepTemplate.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ReportHabTemplate_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(Me.bsiRepTemplate.ItemLinks, AddressOf ReportHabTemplate_Changed)
 
         Me.bsiRepTemplate.ItemLinks.Clear()
 
@@ -551,11 +547,7 @@ Partial Public Class ucHabTabPolterdaten
 
         ' The list is rebuilt each time: the Standard entry with Name "0" first, then the user's
         ' saved models. Each item's Tag holds the layout and its Name holds the ID.
-        For k As Integer = bsiModel_Spalten.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModel_Spalten.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf ModelColumn_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModel_Spalten.ItemLinks, AddressOf ModelColumn_Changed)
 
         bsiModel_Spalten.ItemLinks.Clear()
 

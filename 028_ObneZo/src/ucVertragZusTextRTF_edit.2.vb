@@ -181,11 +181,7 @@ Partial Public Class ucVertragZusTextRTF_edit
         '========================================================
         'Wir schauen mal ob ein vorher gewähltes Geschäftsmodell eine Schablone aufrufen soll
         Dim bolShow = False
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Schablone_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Schablone_Changed)
 
         bsiModelle.ItemLinks.Clear()
         ' The placeholder is always entry 0, with Name 0 and an empty Tag, so data row i sits at

@@ -133,11 +133,7 @@ Public Class ucVertragZusText_edit
     Private Sub InitModelle(strRelation As String)
         Dim bolModelSet As Boolean = False
 
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Model_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Model_Changed)
 
         bsiModelle.ItemLinks.Clear()
         Dim btn As New BarButtonItem(rcZusTextEdit.Manager, CStr(ColString("214")))

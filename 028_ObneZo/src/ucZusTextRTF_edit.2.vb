@@ -203,11 +203,7 @@ Partial Public Class ucZusTextRTF_edit
     Private Sub InitSchablone()
 
         Dim bolFound As Boolean = False
-        For k As Integer = bsiModelle.ItemLinks.Count - 1 To 0 Step -1
-            Dim oldItem As DevExpress.XtraBars.BarItem = bsiModelle.ItemLinks(k).Item
-            RemoveHandler oldItem.ItemClick, AddressOf Schablone_Changed
-            oldItem.Dispose()
-        Next
+        CalneRio.C_Menu.DisposeItems(bsiModelle.ItemLinks, AddressOf Schablone_Changed)
 
         bsiModelle.ItemLinks.Clear()
 
