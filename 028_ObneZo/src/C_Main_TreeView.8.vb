@@ -306,6 +306,9 @@ Partial Public Class C_Main_TreeView
                 ' Ensures a trailing separator, so "C:\Imp" becomes "C:\Imp\" before "abgewiesen"
                 ' is appended.
                 If InStrRev(PfadA, "\") <> Len(PfadA) Then PfadA = PfadA & "\"
+            Else
+                C_MssgBox.Meldung("FE-GL-58{" & vbCrLf & "abgewiesen}", ucMssgBoxTyp.Fehler, "", "")
+                Return False
             End If
 
             Dim bErg As Boolean
