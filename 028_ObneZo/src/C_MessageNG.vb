@@ -997,9 +997,9 @@ Public Class C_MessageNG
     'Vorfahre eines ACL-Satzes aus den Spalten ID_ACL_0 bis ID_ACL_4
     Private Shared Function FindAclParent(pRow As DataRow, pId As Integer) As Integer
 
-        ' Scans from level 0 upward and returns the first filled ID other than the row's own.
+        ' Scans from level 4 downward and returns the deepest filled ID other than the row's own.
         ' Returns 0 when there is none.
-        For i = 0 To 4
+        For i = 4 To 0 Step -1
             Dim id_parent = pRow.Field(Of Integer?)("ID_ACL_" & i)
             If id_parent.HasValue AndAlso id_parent.Value <> pId Then Return id_parent.Value
         Next

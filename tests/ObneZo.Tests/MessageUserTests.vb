@@ -202,4 +202,13 @@ Public Class MessageUserTests
         Return Nothing
     End Function
 
+    <Fact>
+    Public Sub Broadcast_AclTree_EachEntryUnderItsDirectParent()
+        ' Below the seed's organisation 1: district 2, and its sub-district 3.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0, ID_ACL_1) VALUES (N'NORD', N'0102', N'Revier Nord', 0, 1, 2)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL (KURZ, ACL, LANG, UNZULASSIG, ID_ACL_0, ID_ACL_1, ID_ACL_2) VALUES (N'N1', N'010203', N'Bezirk Nord 1', 0, 1, 2, 3)")
+        Dim items = Global.ObneZo.C_MessageNG.LoadAclItems()
+        Assert.Equal("1:0|2:1|3:2", String.Join("|", items.OrderBy(Function(x) x.Id).Select(Function(x) x.Id & ":" & x.ParentId)))
+    End Sub
+
 End Class
