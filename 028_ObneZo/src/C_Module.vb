@@ -111,11 +111,11 @@ Public Class C_Module
                 Dim sql As String = $"SELECT NUMMER FROM TRANSPORTAUFTRAG WHERE ID = {pId}"
                 dt = C_Data.Table(sql)
                 captionName = lStr("2179")
-            Case "CIM_KOPF"
+            Case "CIM_KOPF", "CIM"
                 Dim sql As String = $"SELECT NUMMER FROM CIM_KOPF WHERE ID = {pId}"
                 dt = C_Data.Table(sql)
                 captionName = lStr("3604")
-            Case "OBRINO_KOPF"
+            Case "OBRINO_KOPF", "OBRINO"
                 Dim sql As String = $"SELECT NAME FROM OBRINO_KOPF WHERE ID = {pId}"
                 dt = C_Data.Table(sql)
                 captionName = lStr("3005")

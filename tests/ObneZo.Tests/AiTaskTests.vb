@@ -501,4 +501,13 @@ Public Class AiTaskTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub Task_OnAFreightBillOrAMeasure_ShowsTheRecordsNumberOrName()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CIM_KOPF (NUMMER) VALUES (N'CIM-7')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO OBRINO_KOPF (NAME) VALUES (N'Pflanzung Nord')")
+        Dim caption = Function(m As String) Global.ObneZo.C_AufgabeNG.GetModuleCaption(New Global.ObneZo.AufgabeNGItem With {.ModuleId = 1, .ModuleName = m})
+        Assert.EndsWith(": CIM-7", caption("CIM"))
+        Assert.EndsWith(": Pflanzung Nord", caption("OBRINO"))
+    End Sub
+
 End Class
