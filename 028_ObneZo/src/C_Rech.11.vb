@@ -19,6 +19,7 @@ Partial Public Class C_Rech
         Dim tSchr As Integer
         Dim tReturnvalue As Integer
         Dim tTyp As Integer
+        Dim tRetStart As Integer
 
         'Get ID_TKatAdress
         tTableAdr = DorlaVex.C_Data.Table("SELECT ID FROM T_KAT_ADRESS WHERE TYP='" & Mid(pTyp, 8) & "'")
@@ -96,9 +97,9 @@ Partial Public Class C_Rech
                         Case 5 'Abschlagszahlung
                             tOK = F_Abschlagszahlung.Run(pIdRechKopf, False, "Schritt 5 von 5")
                             If Not tOK Then tSchr = 99
-                            ' Exit Do runs before the cancel check, so the result of this last
-                            ' step never reaches the delete handling.
-                            Exit Do
+                            ' Exit Do runs only when this last step succeeds, so a cancel
+                            ' reaches the delete handling.
+                            If tOK Then Exit Do
                     End Select
 
                     If tSchr = 0 OrElse tSchr = 99 Then
@@ -165,6 +166,7 @@ Partial Public Class C_Rech
                 ' Each pass defaults to advancing one step. Branches override this to skip steps
                 ' or to cancel.
                 tSchr = 1
+                tRetStart = tReturnvalue
 
                 Select Case tSchritt
                     Case 1 'Select Titel, Rechungsdaten Vertrag, Adresse
@@ -408,6 +410,7 @@ Partial Public Class C_Rech
                 ' Cancel handling matches the order path. 0 deletes at once, while 99 asks
                 ' "SI-RE-02" and returns to the same step unless the user answers Yes.
                 If tSchr = 0 OrElse tSchr = 99 Then
+                    tReturnvalue = tRetStart
                     If tSchr <> 0 Then
                         If LanviVo.C_MssgBox.Meldung("SI-RE-02{}", LanviVo.ucMssgBoxTyp.ucOkNo, "", "") <> MsgBoxResult.Yes Then
                             Continue Do
