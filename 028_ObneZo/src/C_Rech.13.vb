@@ -74,7 +74,9 @@ Partial Public Class C_Rech
         ctr = Nothing
         f1.ShowDialog()
         ' IsWeiter is read after the dialog closes and tells the caller whether to go on.
-        Return rh.IsWeiter
+        Dim bolWeiter As Boolean = rh.IsWeiter
+        f1.Dispose()
+        Return bolWeiter
     End Function
     Private Shared Function ShowPreis(pIdRechKopf As Integer, pAddCaption As String) As Boolean
         Dim f1 As New DevExpress.XtraEditors.XtraForm With {.StartPosition = FormStartPosition.CenterScreen,
@@ -94,7 +96,9 @@ Partial Public Class C_Rech
         ctr.Dock = DockStyle.Fill
         ctr = Nothing
         f1.ShowDialog()
-        Return rh.IsWeiter
+        Dim bolWeiter As Boolean = rh.IsWeiter
+        f1.Dispose()
+        Return bolWeiter
     End Function
 
     Public Shared Function AuswahlAdr(pReadOnly As Boolean, pIdRechKopf As Integer, pStrIZ As String, pKatTyp As String, pAddCaption As String, pStrWhere_Ids As String) As Boolean
