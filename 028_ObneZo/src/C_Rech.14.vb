@@ -77,11 +77,10 @@ Partial Public Class C_Rech
 
                                 ' Replace turns a decimal comma into a valid SQL literal, so
                                 ' "12,50" becomes "12.50".
-                                strUpdPreis = strUpdPreis & vbCrLf & "UPDATE #HAB_ID SET VERTRAG_PREIS = VERTRAG_PREIS + " & alPreis.Item(i).Item(4).ToString.Replace(",", ".") & " FROM " & alPreis.Item(i).Item(1) & " INNER JOIN #HAB_ID ON #HAB_ID.ID_HAB = HAB.ID" &
-                                    IIf(alPreis.Item(i).Item(2) = "", "", " AND (" & alPreis.Item(i).Item(2) & ")")
-
                                 ' Einheit nur überschreiben, wenn sicher kein_Vertrag
-                                IIf(bolIstEinheitAlsVerrech = False AndAlso IsDBNull(alPreis.Item(i).Item(4)) = False AndAlso IsDBNull(alPreis.Item(i).Item(5)) = False, " AND #HAB_ID.ID_T_ME = " & alPreis.Item(i).Item(5), "")
+                                strUpdPreis = strUpdPreis & vbCrLf & "UPDATE #HAB_ID SET VERTRAG_PREIS = VERTRAG_PREIS + " & alPreis.Item(i).Item(4).ToString.Replace(",", ".") & " FROM " & alPreis.Item(i).Item(1) & " INNER JOIN #HAB_ID ON #HAB_ID.ID_HAB = HAB.ID" &
+                                    IIf(alPreis.Item(i).Item(2) = "", "", " AND (" & alPreis.Item(i).Item(2) & ")") &
+                                    IIf(bolIstEinheitAlsVerrech = False AndAlso IsDBNull(alPreis.Item(i).Item(4)) = False AndAlso IsDBNull(alPreis.Item(i).Item(5)) = False, " AND #HAB_ID.ID_T_ME = " & alPreis.Item(i).Item(5), "")
 
                             End If
                         Else
