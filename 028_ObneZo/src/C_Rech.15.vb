@@ -19,6 +19,7 @@ Partial Public Class C_Rech
         'pIdhabs als kommaseparierter string wird in temptable #HHAAB übertragen
         strSQL = "SELECT ID INTO #HHAAB FROM Split('" & Replace(pIdHABsByRef, "'", "''") & "') A"
         C_Data.ExecuteSQL(strSQL)
+        Try
 
         'für preisabruf hauptkundenId für rechnungsadresse lesen
         Dim lIdTkatAdressRech As Integer = 0
@@ -71,10 +72,10 @@ Partial Public Class C_Rech
 
                     'einfache rech
                     If palPreisByRef(I)(1) = "" Then
-                        strSQL = "UPDATE #VERTPR SET PREIS = PREIS + " & palPreisByRef(I)(4).ToString().Replace(",", ".") & " WHERE ID_HAB IN (SELECT HAB.ID FROM HAB WHERE HAB.ID IN (SELECT ID_HAB FROM #VERTPR)" & IIf(pIstEinheitAls_Verrech = False AndAlso Not IsDBNull(palPreisByRef(I)(5)), " AND HAB.ID_T_ME = " & palPreisByRef(I)(5), "") & ")"
+                        strSQL = "UPDATE #VERTPR SET PREIS = PREIS + " & palPreisByRef(I)(4).ToString().Replace(",", ".") & " WHERE ID_HAB IN (SELECT HAB.ID FROM HAB LEFT JOIN HAB_RECH_DATA HRDME ON HRDME.ID_HAB = HAB.ID AND HRDME.ID_T_KAT_ADRESS = " & lIdTkatAdressRech & " WHERE HAB.ID IN (SELECT ID_HAB FROM #VERTPR)" & IIf(pIstEinheitAls_Verrech = False AndAlso Not IsDBNull(palPreisByRef(I)(5)), " AND HRDME.ID_T_ME = " & palPreisByRef(I)(5), "") & ")"
                         C_Data.ExecuteSQL(strSQL)
                     Else 'komplexe rech
-                        strSQL = "UPDATE #VERTPR SET PREIS = PREIS + " & palPreisByRef(I)(4).ToString().Replace(",", ".") & " WHERE ID_HAB IN (SELECT HAB.ID FROM " & palPreisByRef(I)(1) & " WHERE HAB.ID IN (SELECT ID_HAB FROM #VERTPR)" & IIf(palPreisByRef(I)(2) = "", "", " AND (" & palPreisByRef(I)(2) & ")") & IIf(pIstEinheitAls_Verrech = False AndAlso Not IsDBNull(palPreisByRef(I)(5)), " AND HAB.ID_T_ME = " & palPreisByRef(I)(5), "") & ")"
+                        strSQL = "UPDATE #VERTPR SET PREIS = PREIS + " & palPreisByRef(I)(4).ToString().Replace(",", ".") & " WHERE ID_HAB IN (SELECT HAB.ID FROM " & palPreisByRef(I)(1) & " LEFT JOIN HAB_RECH_DATA HRDME ON HRDME.ID_HAB = HAB.ID AND HRDME.ID_T_KAT_ADRESS = " & lIdTkatAdressRech & " WHERE HAB.ID IN (SELECT ID_HAB FROM #VERTPR)" & IIf(palPreisByRef(I)(2) = "", "", " AND (" & palPreisByRef(I)(2) & ")") & IIf(pIstEinheitAls_Verrech = False AndAlso Not IsDBNull(palPreisByRef(I)(5)), " AND HRDME.ID_T_ME = " & palPreisByRef(I)(5), "") & ")"
                         C_Data.ExecuteSQL(strSQL)
                     End If
 
@@ -82,8 +83,10 @@ Partial Public Class C_Rech
             End If
         Next
 
-        'drop table->
-        C_Data.ExecuteSQL("DROP TABLE #HHAAB")
+        Finally
+            'drop table->
+            C_Data.ExecuteSQL("DROP TABLE #HHAAB")
+        End Try
 
     End Sub
 
@@ -202,7 +205,7 @@ Partial Public Class C_Rech
         '
         Try
 
-            Dim dpp As New DevExpress.Pdf.PdfDocumentProcessor
+            Using dpp As New DevExpress.Pdf.PdfDocumentProcessor
             dpp.CreateEmptyDocument(strExportFilePath)
 
             'GET FILE FROM DB
@@ -222,6 +225,7 @@ Partial Public Class C_Rech
 
             dpp.SaveDocument(strExportFilePath)
             dpp.CloseDocument()
+            End Using
 
         Catch ex As Exception
             ' Any error returns an empty string. So does a missing output file, so callers should
