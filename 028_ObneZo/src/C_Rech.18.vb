@@ -197,9 +197,9 @@ Partial Public Class C_Rech
                         If IO.File.Exists(lFilename) Then
                             IO.File.Delete(lFilename)
                         End If
-                        Dim lFs As New IO.FileStream(lFilename, IO.FileMode.Create, IO.FileAccess.Write)
-                        lFs.Write(lImageData, 0, lImageData.Length)
-                        lFs.Close()
+                        Using lFs As New IO.FileStream(lFilename, IO.FileMode.Create, IO.FileAccess.Write)
+                            lFs.Write(lImageData, 0, lImageData.Length)
+                        End Using
 
                         ' The file goes into lListAttachmentFiles for deletion after the form and
                         ' into lArrAttachmentFiles for the XRech build.
