@@ -264,9 +264,9 @@ Partial Public Class C_Rech
                 ' falls back to the goods price alone, and the referenced lines are ignored.
                 If mDt.Rows(t)("MENGE_AUS").ToString() = "RECH_PREIS" AndAlso
                    mDt.Rows(t)("SUBSET_DEF").ToString() <> "" AndAlso
-                   mRowsBasis.Length > 0 AndAlso
-                   IsDBNull(mRowsBasis(0)("CNT")) = False AndAlso
-                   mRowsBasis(0)("CNT") = 0 AndAlso mCalcSumme <> 0 Then
+                   (mRowsBasis.Length = 0 OrElse
+                    IsDBNull(mRowsBasis(0)("CNT")) OrElse
+                    mRowsBasis(0)("CNT") = 0) AndAlso mCalcSumme <> 0 Then
                     mAbschlagMenge = mWarenpreisNo
                 Else
                     Dim mArrLine() As String = Split(mDt.Rows(t)("WERT_LINE").ToString(), ",")
