@@ -144,10 +144,10 @@ Partial Public Class C_Rech
 
                             UpdRechWarenPreis(dt1.Rows(j)(0))
 
-                            ' The grouped insert returns only the new IDs, so the order, project
-                            ' and Betriebsnr keys of each group are read back from the inserted
-                            ' row to find which source records belong to it.
-                            Dim dt2 As DataRow = Table("Select ID_AUFTRAG_KOPF,ID_T_KLR_PROJEKT,ID_T_KLR_BETRIEBSNR FROM RECH_WAREN WHERE ID = " & dt1.Rows(j)(0)).Rows(0)
+                            ' The grouped insert returns only the new IDs, so the product, order,
+                            ' project and Betriebsnr keys of each group are read back from the
+                            ' inserted row to find which source records belong to it.
+                            Dim dt2 As DataRow = Table("Select ID_AUFTRAG_KOPF,ID_T_KLR_PROJEKT,ID_T_KLR_BETRIEBSNR,ID_WARENKATALOG_NUR_INFO FROM RECH_WAREN WHERE ID = " & dt1.Rows(j)(0)).Rows(0)
 
                             ' IIf turns an empty ToString(), which is what a DBNull key gives,
                             ' into "Is NULL", because "= NULL" never matches in SQL and those
@@ -161,6 +161,7 @@ Partial Public Class C_Rech
                                 & " And BELEGE.ID_AUFTRAG_KOPF" & IIf(dt2("ID_AUFTRAG_KOPF").ToString() = "", " Is NULL", " = " & dt2("ID_AUFTRAG_KOPF").ToString()) _
                                 & " And BELEGE.ID_T_KLR_PROJEKT" & IIf(dt2("ID_T_KLR_PROJEKT").ToString() = "", " Is NULL", " = " & dt2("ID_T_KLR_PROJEKT").ToString()) _
                                 & " And BELEGE.ID_T_KLR_BETRIEBSNR" & IIf(dt2("ID_T_KLR_BETRIEBSNR").ToString() = "", " Is NULL", " = " & dt2("ID_T_KLR_BETRIEBSNR").ToString()) _
+                                & " And BELEGE.ID_WARENKATALOG = " & dt2("ID_WARENKATALOG_NUR_INFO").ToString() _
                                 & ")")
 
                             RetVal = True

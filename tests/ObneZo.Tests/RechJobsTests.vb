@@ -625,4 +625,22 @@ Public Class RechJobsTests
         Assert.Equal("ST-1_300.pdf", DorlaVex.C_Data.Table("SELECT RECH_STORNO_DOKUMENT FROM RECH_KOPF_DOKUMENTE WHERE ID_RECH_KOPF = 2").Rows(0)(0).ToString)
     End Sub
 
+    <Fact>
+    Public Sub AuftragToWaren_GroupedReceiptLinesOfTwoCatalogueEntriesOfOneName_EachLinkedToItsOwnLine()
+        ' The order picker lists both entries under one article node (grouped by name), so they come as one entry.
+        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'KUNDE', N'Kunde', N'KUNDE', 0)",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, RE_NUMMER, IST_NETTO) VALUES (1, 1, N'RE-1', 1)",
+                       "INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (N'7', N'Zaunmaterial', 1)",
+                       "INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (N'8', N'Zaunmaterial', 1)",
+                       "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')",
+                       "INSERT INTO BELEGE_KOPF (NUMMER, ID_ACL, DATUM) VALUES (N'B-1', 1, '2026-03-02')",
+                       "INSERT INTO BELEGE (ID_BELEGE_KOPF, ID_AUFTRAG_KOPF, ID_WARENKATALOG, MENGE) VALUES (1, 1, 1, 5)",
+                       "INSERT INTO BELEGE (ID_BELEGE_KOPF, ID_AUFTRAG_KOPF, ID_WARENKATALOG, MENGE) VALUES (1, 1, 2, 3)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Assert.True(Global.ObneZo.C_Rech.AuftragToWaren(New ArrayList From {New Object() {1, "1,2", 1}}, 1), Messages())
+        Dim links = DorlaVex.C_Data.Table("SELECT B.ID_WARENKATALOG, W.ID_WARENKATALOG_NUR_INFO, CAST(W.MENGE AS INT) FROM BELEGE B INNER JOIN RECH_WAREN W ON W.ID = B.ID_RECH_WAREN ORDER BY B.ID")
+        Assert.Equal("1|1|5,2|2|3", String.Join(",", links.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray))))
+    End Sub
+
 End Class
