@@ -256,6 +256,7 @@ Partial Public Class C_Rech
         Dim fInput As New F_InputBox()
         Dim strSQLNrGen As String = GetRechName(pIdRechKopf, sqlStr)
         If strSQLNrGen = "ERR" Then
+            fInput.Dispose()
             WaitCursor.SetVisible = True
             Return False
         End If
