@@ -135,6 +135,7 @@ Partial Public Class C_Rech
 
         ValvaLia.WaitFormDialog.SetWaitFormCaption("Xrechnung")
         ValvaLia.WaitFormDialog.SetWaitFormDescription("Generating...")
+        Try
 
         'BT-151
         dtp.Columns.Add("BT151", Type.GetType("System.String"))
@@ -252,6 +253,10 @@ Partial Public Class C_Rech
         ' GenXML gets the tables without them.
         dtp.Columns.Remove(dtp.Columns("ID_T_MWST"))
         dtA.Columns.Remove(dtA.Columns("ID_T_MWST"))
+        Catch
+            ValvaLia.WaitFormDialog.CloseForm()
+            Throw
+        End Try
 
         Dim Gen As New RalnoZo.Gen("NG", User_Kurz, "")
         Dim genCheck As Integer = Gen.GenXML(dtK, dtp, dtA, path, Ust, alFile)
