@@ -236,9 +236,10 @@ Partial Public Class C_Rech
                                 If CurrentRow = ixQuantity AndAlso ixText <> -1 Then
                                     ' A comma means the summed quantity mixes different texts, so
                                     ' the quantity is left empty. Otherwise the single text goes
-                                    ' into the row and the collector is reset.
+                                    ' into the row. The collector is reset in both cases.
                                     If InStr(orgdt.Rows(groups_index + 1)(ixText).ToString, ",") Then
                                         dr(CurrentRow) = DBNull.Value
+                                        orgdt.Rows(groups_index + 1)(ixText) = DBNull.Value
                                     Else
                                         dr(ixText) = orgdt.Rows(groups_index + 1)(ixText).ToString
                                         orgdt.Rows(groups_index + 1)(ixText) = DBNull.Value
