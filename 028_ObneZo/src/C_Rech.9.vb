@@ -30,13 +30,15 @@ Partial Public Class C_Rech
         ' Ensures indices 0 to 2 exist even when CONFIG_HOLZ has fewer "|" parts. Missing parts
         ' stay Nothing, hence the IsNothing checks.
         ReDim Preserve lConfHolz(2)
-        lAbzString = Split(If(IsNothing(lConfHolz(0)), "", lConfHolz(0)), ";")
+        ' Empty entries are left out, as the writers of CONFIG_HOLZ leave them out, so COLn
+        ' numbering stays in step with the stored columns.
+        lAbzString = Array.FindAll(Split(If(IsNothing(lConfHolz(0)), "", lConfHolz(0)), ";"), Function(s) Trim(s) <> "")
         ' The "0" prefix makes an empty setting parse as 0.
         lAbzugspos = CInt("0" & If(IsNothing(lConfHolz(2)), "", lConfHolz(2).ToString))
         ReDim lTableRows(0)
         lTableRows(0) = New DevExpress.XtraReports.UI.XRTableRow
         'Spalten müssen allenfalls geändert und noch übersetzt werden
-        If lAbzString.Length = 1 AndAlso lAbzString(0) = "" Then
+        If lAbzString.Length = 0 Then
             ' Without a column configuration, only the empty header row is returned.
             GenTabrowHolzNew = lTableRows
             Exit Function
@@ -245,7 +247,7 @@ Partial Public Class C_Rech
             lColName = ""
             ' Ids that resolve to no column are skipped here, and the remaining ones are still
             ' listed.
-            If C_Gen.GetColumn(C_Gen.TypGen("RECH_HDS"), CInt(lZusatzabschluss(lCol)), False, False, lColName) = "" Then Continue For
+            If Trim(lZusatzabschluss(lCol)) = "" OrElse C_Gen.GetColumn(C_Gen.TypGen("RECH_HDS"), CInt(lZusatzabschluss(lCol)), False, False, lColName) = "" Then Continue For
             lFormatList.Add(lZusatzabschluss(lCol))
             lColValue = C_Gen.GetColumnCaption(CInt(lZusatzabschluss(lCol)), lModConfig)
             lHeaderList.Add({lColValue, lColName})
