@@ -17,6 +17,7 @@ Public Class C_SupportCenter
         If bolAction = 0 Then Return True
 
         If File.Exists(exePath) = False Then
+            If bolAction < 0 Then RefreshRegistryEntry(bolAction)
             Return False
         End If
 
