@@ -65,7 +65,7 @@ Public Class C_TerminPlan
         sqlCmd += "  SELECT DISTINCT  " _
            + " ADR.ID " _
            + " ,ADR.KURZBEZEICHNUNG [CAPTION] " _
-           + ",ADR.NAME  [CAPTION] " _
+           + ",ADR.NAME  [Name] " _
            + "FROM ADR  " _
            + " WHERE ADR.UNZULASSIG = 0 "
         sqlCmd += C_Selection.ACL_ORG("ADR", LanviVo.C_SharedData.ID_ACL)
@@ -103,8 +103,7 @@ Public Class C_TerminPlan
         Dim jahr As Integer = jahrWoche.Item1
         Dim woche As Integer = jahrWoche.Item2
 
-        Dim sqlCmd As String = String.Format("
-            SELECT WEEK_DAY, WEEK_NR
+        Dim sqlCmd As String = String.Format("SELECT WEEK_DAY, WEEK_NR
             INTO #DAYS
             FROM dbo.f_midetor_WORKING_WEEK_DAYS('{0:yyyy-MM-dd}')
 
@@ -139,9 +138,9 @@ Public Class C_TerminPlan
                    CAST(NULL AS NVARCHAR(200)),
                    CAST(NULL AS NVARCHAR(20))
             FROM #DAYS
-            LEFT JOIN TERMIN_PLAN_BEM BEM ON BEM.JAHR = {2} AND BEM.WOCHE = {3}
+            LEFT JOIN TERMIN_PLAN_BEM BEM ON BEM.ID_ACL = @pIdAcl AND BEM.JAHR = {2} AND BEM.WOCHE = {3}
             DROP TABLE #DAYS", datumPlan, demoGetColorColumn("TERMIN_PLAN.ID_AUFTRAG_KOPF"), jahr, woche)
-        Return C_Data.Table(sqlCmd)
+        Return C_Data.Table(sqlCmd, {C_Data.ParBindInt32("pIdAcl", LanviVo.C_SharedData.ID_ACL)})
     End Function
 
     ''' <summary>

@@ -126,6 +126,18 @@ Public Class PlanJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub C_TerminPlan_TheWeeksDayRemarks_OnlyTheUsersAclsRemarks()
+        Dim monday = Today.AddDays(-((Today.DayOfWeek + 6) Mod 7))
+        Dim woche = DatePart(DateInterval.WeekOfYear, monday, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+        For Each acl In {1, 2}
+            Sql($"INSERT INTO TERMIN_PLAN_BEM (ID_ACL, JAHR, WOCHE, BEMERKUNG1) VALUES ({acl}, {monday.Year}, {woche}, N'Montag {acl}')")
+        Next
+        Dim bem = Global.ObneZo.C_TerminPlan.getDS_PlanAll(monday).Rows.Cast(Of DataRow)().Where(Function(r) r("TYP").ToString() = "BEM").ToList()
+        Assert.Equal(5, bem.Count)
+        Assert.Equal("Montag 1", bem.Single(Function(r) CInt(r("ID")) = -1)("BEMERKUNG"))
+    End Sub
+
+    <Fact>
     Public Sub R_LohnMitarbeiterMonth_TheWorkersDaysAllowancesHolidayCreditAndBalance()
         Sql("INSERT INTO ADR (KURZ, NUMMER, NAME, UNZULASSIG) VALUES (N'HUBER', N'501', N'Huber', 0)",
             "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-1', N'Pflege')",
