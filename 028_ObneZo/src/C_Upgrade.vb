@@ -148,14 +148,15 @@ Public Class C_Upgrade
 
         Dim setupExe As String = files(0)
         Try
-            Dim p As New Process()
-            With p.StartInfo
-                .FileName = setupExe
-                .WindowStyle = ProcessWindowStyle.Normal
-            End With
+            Using p As New Process()
+                With p.StartInfo
+                    .FileName = setupExe
+                    .WindowStyle = ProcessWindowStyle.Normal
+                End With
 
-            p.Start()
-            p.WaitForExit()
+                p.Start()
+                p.WaitForExit()
+            End Using
 
             C_MssgBox.Meldung("IN-GL-27", ucMssgBoxTyp.Hinweis, "", "")
 
