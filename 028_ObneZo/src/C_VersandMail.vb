@@ -266,13 +266,15 @@ Public Class C_VersandMail
         LogMail_Start(IdMail)
         Dim bolUseOutLook = C_AppSettings.GetAppSettings(Of Boolean)("VERSANDMODUL_USE_OUTLOOK")
         Dim retVal As Boolean = False
-        If bolUseOutLook Then
-            retVal = Mail_Show_Outlook(IdMail)
-        Else
-            retVal = Mail_Show_NG(IdMail)
-        End If
-
-        LogMail_End(IdMail)
+        Try
+            If bolUseOutLook Then
+                retVal = Mail_Show_Outlook(IdMail)
+            Else
+                retVal = Mail_Show_NG(IdMail)
+            End If
+        Finally
+            LogMail_End(IdMail)
+        End Try
         Return retVal
     End Function
 
@@ -311,17 +313,19 @@ Public Class C_VersandMail
             End If
         Next i
 
-        If ngList.Count > 0 Then
-            PrintDokuments(ngList)
-        End If
-        If outlookList.Count > 0 Then
-            SendDokuments(outlookList, bolBackround)
-        End If
-
-        'EinzeilLog: End-Datum and Flag IST_BEARBEITUNG aktualisieren
-        For i = 0 To allList.Count - 1
-            LogMail_End(CInt("0" & allList(i)))
-        Next i
+        Try
+            If ngList.Count > 0 Then
+                PrintDokuments(ngList)
+            End If
+            If outlookList.Count > 0 Then
+                SendDokuments(outlookList, bolBackround)
+            End If
+        Finally
+            'EinzeilLog: End-Datum and Flag IST_BEARBEITUNG aktualisieren
+            For i = 0 To allList.Count - 1
+                LogMail_End(CInt("0" & allList(i)))
+            Next i
+        End Try
 
         Return True
     End Function
@@ -349,7 +353,7 @@ Public Class C_VersandMail
             Return False
         End If
 
-        Dim strOutDocName As String = System.IO.Path.Combine(strTempPath, "Mailversand_" & Now.ToString("yyyyMMHH_HHmmssfff") & ".pdf")
+        Dim strOutDocName As String = System.IO.Path.Combine(strTempPath, "Mailversand_" & Now.ToString("yyyyMMdd_HHmmssfff") & ".pdf")
         WaitCursor.Show(parentFrom)
         ' A document that cannot be appended is recorded as an error, and the merge goes on with
         ' the rest.
@@ -569,6 +573,7 @@ Public Class C_VersandMail
     ''' files that are not PDF are rejected before any of these sources is tried.
     ''' </summary>
     Private Function GetDocuments(strIdsMail As String, isPrint As Boolean) As List(Of MyList)
+        _erorList.Clear()
         strIdsMail = JoinIds(strIdsMail)
         WaitCursor.Show(parentFrom)
         Dim result As New List(Of MyList)
