@@ -184,7 +184,7 @@ Public Class C_WizardAngebot
                     End If
                 Else
                     '******************************************************************************************
-                    If C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623"))) Then
+                    If C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623") & "}")) Then
                         intmove = 1
                         NextStep = False
 
@@ -250,7 +250,7 @@ Public Class C_WizardAngebot
                     ' For entry from an order (retAction1 2), the contract is not selected again.
                     If retAction1 <> 2 Then   'muss doch nochmal den Vertrag auswählen
 
-                        If Not C_Angebot.AuswahlVertrag(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("1936"))) Then
+                        If Not C_Angebot.AuswahlVertrag(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("1936") & "}")) Then
                             intmove = 99
                         Else
                             intmove = 1
@@ -317,7 +317,7 @@ Public Class C_WizardAngebot
                     intmove = 1
                 Else
 
-                    If Not C_Angebot.AuswahlVertrag(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("1936"))) Then
+                    If Not C_Angebot.AuswahlVertrag(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("1936") & "}")) Then
                         intmove = 99
                     Else
                         intmove = 1
@@ -340,7 +340,7 @@ Public Class C_WizardAngebot
                         ' '******************************************************************************************
                         If StartOverAddress Then
 
-                            If C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623"))) Then
+                            If C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623") & "}")) Then
                                 intmove = 1
                                 NextStep = True
 
@@ -406,7 +406,7 @@ Public Class C_WizardAngebot
                     Case 2, 3
 
                         'Spalte definieren
-                        If Not C_Angebot.ArtikelSpalte(IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("2627"))) Then
+                        If Not C_Angebot.ArtikelSpalte(IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("2627") & "}")) Then
                             intmove = 99
                         Else
                             ' The current page is expected to be the article page added in step 6;
@@ -497,21 +497,22 @@ Public Class C_WizardAngebot
                 ucCntrl.OnWizzardStepCompleted(ucCntrl, True)
 
             Case "HOLZ"
-                If Not C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623"))) Then Exit Sub
+                If Not C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623") & "}")) Then Exit Sub
                 If WizardForm.CurrentControl Is Nothing Then Exit Sub
                 DirectCast(WizardForm.CurrentControl, ucAngebotHolz_info).Run(IdKopf, False)
 
             Case "HOLZEDIT"
-                If Not C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623"))) Then Exit Sub
+                If Not C_Angebot.ShowHolz(WizardForm, IdKopf, C_Loc.MeldungText("IN-G1-08{" & colString("2623") & "}")) Then Exit Sub
                 If WizardForm.CurrentControl Is Nothing Then Exit Sub
                 DirectCast(WizardForm.CurrentControl, ucAngebotHolz_edit).Run(IdKopf, False, False)
 
                 '======================================================
             Case "ARTIKEL"
-                Dim dfrmAddress As New F_Rech_Waren
-                If Not dfrmAddress.Run("ANGEBOT_KOPF", IdKopf, False, False, colString("1940") & " " & colString("2625")) Then Exit Sub
-                If WizardForm.CurrentControl Is Nothing Then Exit Sub
-                DirectCast(WizardForm.CurrentControl, ucArtikel_edit).Run("ANGEBOT_KOPF", IdKopf, False)
+                Using dfrmAddress As New F_Rech_Waren
+                    If Not dfrmAddress.Run("ANGEBOT_KOPF", IdKopf, False, False, colString("1940") & " " & colString("2625")) Then Exit Sub
+                    If WizardForm.CurrentControl Is Nothing Then Exit Sub
+                    DirectCast(WizardForm.CurrentControl, ucArtikel_edit).Run("ANGEBOT_KOPF", IdKopf, False)
+                End Using
         End Select
     End Sub
 
