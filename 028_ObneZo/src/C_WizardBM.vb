@@ -251,7 +251,7 @@ Public Class C_WizardBM
             ' page is expected to be of the matching type. The CType cast throws otherwise.
             Case "KUNDE"
 
-                If Not c_BM.AuswahlAdr(False, Me.IdKopf, WfpLocCore.C_Loc.MeldungText("IN-G1-08{" & colString.Item("1862"))) > 0 Then
+                If Not c_BM.AuswahlAdr(False, Me.IdKopf, WfpLocCore.C_Loc.MeldungText("IN-G1-08{" & colString.Item("1862") & "}")) > 0 Then
                     'Keine Auswahl getroffen:
                     Exit Sub
                 Else
@@ -264,7 +264,7 @@ Public Class C_WizardBM
                 End If
             Case "HOLZ"
                 'Holzpositionen werden direkt im Control bearbeitet.
-                If c_BM.ShowHolz(IdKopf, WfpLocCore.C_Loc.MeldungText("IN-G1-08{" & colString.Item("2623"))) Then
+                If c_BM.ShowHolz(IdKopf, WfpLocCore.C_Loc.MeldungText("IN-G1-08{" & colString.Item("2623") & "}")) Then
                     'Auswahl getroffen, Control neu starten:
                     If Not WizardForm.CurrentControl Is Nothing Then
                         Dim uc As ucHolzBM_info = CType(WizardForm.CurrentControl, ucHolzBM_info)
