@@ -164,7 +164,7 @@ Public Class C_WizardChangeKunde
     Public Overrides Sub OnCustomButtonClick(strButtonTag As String)
         Select Case strButtonTag
             Case "KUNDE"
-                If AuswahlAdr(MidetorLocCore.C_Loc.MeldungText($"IN-G1-08{{{colString("1862")}")) Then
+                If AuswahlAdr(MidetorLocCore.C_Loc.MeldungText($"IN-G1-08{{{colString("1862")}}}")) Then
                     'Kundenadresse neu laden
                     If WizardForm.CurrentControl IsNot Nothing Then
                         ' The KUNDE button is only added to ucKunde pages in AddButons, so this
