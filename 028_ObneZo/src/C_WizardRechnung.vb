@@ -273,7 +273,7 @@ Public Class C_WizardRechnung
                                 ivb_rb.Dispose()
                                 If ok Then
                                     Dim dt As DataTable = C_Data.Table("SELECT HAB_WAREN_RECH_DATA.ID_ADR FROM RECH_KOPF INNER JOIN RECH_WAREN ON RECH_WAREN.ID_RECH_KOPF = RECH_KOPF.ID INNER JOIN HAB_WAREN_RECH_DATA ON HAB_WAREN_RECH_DATA.ID_RECH_WAREN = RECH_WAREN.ID WHERE RECH_KOPF.ID = " + CStr(IdKopf) + " GROUP BY HAB_WAREN_RECH_DATA.ID_ADR")
-                                    If dt.Rows.Count = 1 Then
+                                    If dt.Rows.Count = 1 AndAlso Not IsDBNull(dt.Rows(0)!ID_ADR) Then
                                         C_Data.ExecuteSQL("UPDATE RECH_KOPF SET ID_ADR_KU = " & dt.Rows(0)!ID_ADR & " WHERE ID = " & IdKopf)
                                         Dim ucKunde As New ucKunde
                                         WizardForm.AddPageToWizard(ucKunde, colString("2624") & " " & colString("728"), True)
@@ -590,7 +590,7 @@ Public Class C_WizardRechnung
                 Select Case retAction1
                     Case C_WizardRechnung.New_FromAngebot
                         ' Builds the invoice from a quotation. A cancel asks before deleting.
-                        If Not C_Rech.CreateFromAngebot(Me.WizardForm, IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("1179"))) Then
+                        If Not C_Rech.CreateFromAngebot(Me.WizardForm, IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("1179") & "}")) Then
                             intmove = 99
                         Else
                             intmove = 1
@@ -598,7 +598,7 @@ Public Class C_WizardRechnung
                     Case C_WizardRechnung.New_ArtikelRechnung, C_WizardRechnung.New_HolzArtikelRechnung, C_WizardRechnung.New_AbschlagsZahlRechnung,
                          C_WizardRechnung.ArtikelRechnung_Waren, C_WizardRechnung.ArtikelRechnung_Lieferschein, C_WizardRechnung.ArtikelRechnung_Hab
                         ' A cancelled column choice asks before deleting.
-                        If Not C_Rech.ArtikelSpalte(IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("2627"))) Then
+                        If Not C_Rech.ArtikelSpalte(IdKopf, typAdrKat, C_Loc.MeldungText("IN-G1-08{" & colString("2627") & "}")) Then
                             intmove = 99
                         Else
                             intmove = 1
@@ -707,7 +707,9 @@ Exit_Function:
             Case "ARTIKEL"
                 Dim F_Rech_Waren As New F_Rech_Waren()
                 ' The page is reloaded only when the article dialog is confirmed.
-                If F_Rech_Waren.Run("RECH_KOPF", IdKopf, False, False, colString("839") & " " & colString("2625")) Then
+                Dim ok As Boolean = F_Rech_Waren.Run("RECH_KOPF", IdKopf, False, False, colString("839") & " " & colString("2625"))
+                F_Rech_Waren.Dispose()
+                If ok Then
                     If Me.WizardForm.CurrentControl Is Nothing Then Exit Sub
                     Dim WizardPage As ucArtikel_edit = CType(Me.WizardForm.CurrentControl, ucArtikel_edit)
                     WizardPage.Run("RECH_KOPF", IdKopf, False)
