@@ -137,9 +137,12 @@ Partial Public Class c_hab
         ' different file names.
         Dim lFilename As String = Path.Combine(lPathTmp, lHabBez & "_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".pdf")
 
-        lRep.ExportToPdf(lFilename, C_PrintXtra.AddPdfDocumentDescription(lHabBez, "Hab", C_SharedData.User_Lang, CType(C_Optionen.GetNumber("PDFQUALITY"), DevExpress.XtraPrinting.PdfJpegImageQuality)))
-
-        lRibb?.Dispose()
+        Try
+            lRep.ExportToPdf(lFilename, C_PrintXtra.AddPdfDocumentDescription(lHabBez, "Hab", C_SharedData.User_Lang, CType(C_Optionen.GetNumber("PDFQUALITY"), DevExpress.XtraPrinting.PdfJpegImageQuality)))
+        Finally
+            lRibb?.Dispose()
+            lRep.Dispose()
+        End Try
 
         ' Collects addresses from invoice data, the header and the lots; rows without an address
         ' or email are dropped, and GROUP BY removes duplicates.
