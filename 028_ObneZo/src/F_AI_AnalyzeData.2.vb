@@ -184,9 +184,9 @@ Partial Public Class F_AI_AnalyzeData
 
     Private Sub btnExportProcessdata_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiExportProcessdata.ItemClick
         Using sfd = New SaveFileDialog()
-            sfd.Filter = "Json (*.json)|*.json"
-            sfd.DefaultExt = "json"
-            sfd.FileName = $"AI_Data_{DateTime.Now:yyyyMMdd_HHmmss}.json"
+            sfd.Filter = "CSV (*.csv)|*.csv"
+            sfd.DefaultExt = "csv"
+            sfd.FileName = $"AI_Data_{DateTime.Now:yyyyMMdd_HHmmss}.csv"
 
             If sfd.ShowDialog() = DialogResult.OK Then
                 Try
