@@ -24,7 +24,7 @@ Partial Public Class F_AI_AnalyzeFile
 #Region "Init / Load …"
 
     Public Function RunMDI(pData As DataTable) As Boolean
-        Run(pData)
+        If Not Run(pData) Then Return False
         Me.Show()
         Return True
     End Function
@@ -41,7 +41,7 @@ Partial Public Class F_AI_AnalyzeFile
         ' Run returns False only when no file service could be created for the selected provider.
         ' In that case the dialog is never shown.
         If Not bolError Then
-            Return True
+            Return False
         End If
 
         Me.ShowDialog()

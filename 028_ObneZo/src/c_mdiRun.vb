@@ -1986,6 +1986,8 @@ Public Class c_mdiRun
                     frmF_AI_AnalyzeFile.BringToFront()
                 End If
             Else
+                If pMainForm IsNot Nothing Then WaitFormDialog.CloseForm()
+                frmF_AI_AnalyzeFile.Dispose()
                 Return Nothing
             End If
         Else
