@@ -239,6 +239,7 @@ Public Class F_AI_Assistant
 
 		Catch ex As Exception
 			' RefreshSessions
+			Meldung($"FE-G1-14{{{vbCrLf}{vbCrLf}{ex.Message}}}", ucMssgBoxTyp.UserInfo, "", "")
 		End Try
 	End Sub
 
