@@ -141,12 +141,18 @@ Public Class F_AI_ChatGrid
             End Sub)
 
             End If
+            If e.Message.FunctionCalls.Count > 0 Then bolChange = True
         End If
     End Sub
 
 
     Private Sub F_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         C_Position.SaveFormDX(Me)
+        If context IsNot Nothing Then
+            AIExtensionsContainerDesktop.Default.RemoveAIToolsContext(context)
+            context.Dispose()
+            context = Nothing
+        End If
     End Sub
 
     Private Sub bbiClose_Click(sender As Object, e As EventArgs) Handles bbiClose.ItemClick
