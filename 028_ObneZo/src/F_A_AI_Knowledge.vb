@@ -88,7 +88,7 @@ Public Class F_A_AI_Knowledge
         ' A value of 0 leaves the focus wherever the grid places it. If the ID is not found,
         ' Integer.MinValue is returned and the focus stays unchanged.
         If pSelID Then
-            Dim i = gvListe.LocateByDisplayText(0, gvListe.Columns("ID"), pSelID.ToString)
+            Dim i = gvListe.LocateByValue("ID", pSelID)
             If Not i = Integer.MinValue Then gvListe.FocusedRowHandle = i
         End If
 
@@ -206,8 +206,8 @@ Public Class F_A_AI_Knowledge
             bbiNeu.Tag = ""
             ' The system prompt is reset after every change to articles or options.
             C_AI_SystemPrompt.Reset()
-            RefreshGrid(lngID)
             EnableButtons(True)
+            RefreshGrid(lngID)
         End If
     End Sub
 

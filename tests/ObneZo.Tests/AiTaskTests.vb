@@ -202,6 +202,52 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
+    Public Sub KnowledgeArticle_SavedBesideAnother_IsTheOneSelectedAfterwards()
+        LanviVo.C_Optionen.SetText("AI_ENDPOINT", "http://127.0.0.1:9/")
+        AIConfig.ReloadConfiguration()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO AI_KNOWLEDGE (TOPIC_KEY, ID_T_AI_KAT, TITEL) VALUES (N'BAUMARTEN', 1, N'Baumarten')")
+        Dim selected As String = "", failure As Exception = Nothing
+        Dim user As New Timer() With {.Interval = 200}
+        AddHandler user.Tick, Sub()
+                                  Dim k = Application.OpenForms.OfType(Of Global.ObneZo.F_A_AI_Knowledge)().FirstOrDefault(Function(o) o.Visible)
+                                  If k Is Nothing Then Return
+                                  user.Stop()
+                                  Try
+                                      ' A new article, listed after Baumarten, saved: the list selects it.
+                                      DirectCast(Member(k, "bbiNeu"), DevExpress.XtraBars.BarItem).PerformClick()
+                                      Member(k, "uctTopicKey").Value = "HOLZARTEN"
+                                      Member(k, "uchKategorie").ValueID = "1"
+                                      Member(k, "uctTitel").Value = "Holzarten"
+                                      Member(k, "ucrTextFix").Value = "Fichte, Tanne"
+                                      DirectCast(Member(k, "bbiSpeichern"), DevExpress.XtraBars.BarItem).PerformClick()
+                                      Dim gv = DirectCast(Member(k, "gvListe"), DevExpress.XtraGrid.Views.Grid.GridView)
+                                      selected = gv.GetDataRow(gv.FocusedRowHandle)("TOPIC_KEY").ToString & " " & Member(k, "uctTitel").Value
+                                  Catch ex As Exception
+                                      failure = ex
+                                  End Try
+                                  k.Close()
+                              End Sub
+        Using host As New Form() With {.ShowInTaskbar = False}
+            AddHandler host.Shown, Sub() host.BeginInvoke(New Action(
+                Sub()
+                    Try
+                        Dim f = Global.ObneZo.c_mdiRun.RunF_AIAssistant(Nothing)
+                        user.Start()
+                        DirectCast(Member(f, "bbiKnowledgeAdmin"), DevExpress.XtraBars.BarItem).PerformClick()
+                        f.Close()
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    host.Close()
+                End Sub))
+            Application.Run(host)
+        End Using
+        user.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("HOLZARTEN Holzarten", selected)
+    End Sub
+
+    <Fact>
     Public Sub Selektion_SuggestAndApply_GivesTheTokensThatSelectTheAddresses()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, NAME, ORT, ID_ACL) VALUES (N'MUELLER', N'Müller', N'Bonn', 1), (N'HUBER', N'Huber', N'Ulm', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-AI-02', N'Daten an den KI-Anbieter übermitteln?', N'Send data to the AI provider?')")
