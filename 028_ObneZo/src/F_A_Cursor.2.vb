@@ -181,9 +181,8 @@ Partial Public Class F_A_Cursor
         Else
             e.Group.ItemLinks.Insert(e.InsertPosition, copy)
         End If
-        ' The copy is dropped as a new item, so the source link is removed here. This assumes the
-        ' dragged link is the one selected in the other list.
-        nbcField_Sel.Groups(0).SelectedLink.Dispose()
+        ' The copy is dropped as a new item, so the dragged source link is removed here.
+        link.Dispose()
     End Sub
 
     Private Sub nbcField_Sel_NavDragDrop(sender As Object, e As DevExpress.XtraNavBar.ViewInfo.NavBarDragDropEventArgs) Handles nbcField_Sel.NavDragDrop
@@ -197,9 +196,9 @@ Partial Public Class F_A_Cursor
         Else
             e.Group.ItemLinks.Insert(e.InsertPosition, copy)
         End If
-        ' The dragged link is removed from the all-fields list, so each field sits in only one
+        ' The dragged link is removed from its source list, so each field sits in only one
         ' list.
-        nbcFields_Alle.Groups(0).SelectedLink.Dispose()
+        link.Dispose()
     End Sub
 
     Private Sub F_A_HAB_Cursor_DragOver(sender As Object, e As DragEventArgs) Handles Me.DragOver
