@@ -76,7 +76,7 @@ Partial Public Class F_A_Eingabe_PlichtN
         Dim crecP3 As ArrayList = c_vertrag.Eingabe_Feld_Preise
 
         ' Verträge erfassen
-        Dim tdta As DataTable = DorlaVex.C_Data.Table("SELECT ISNULL(ISNULL(BEZEICHNUNG_VERTRAG,LANG),KURZ) AS LANG,TYP,  ISNULL(IST_AUSGANGSRECHNUNG,0) AS IST_AUSGANGSRECHNUNG , IST_WALDBESITZER  FROM T_KAT_ADRESS WHERE ISNULL(UNZULASSIG,0)=0 And ISNULL(IST_RECHNUNG,0)=1 ORDER BY LDNR")
+        Dim tdta As DataTable = DorlaVex.C_Data.Table("SELECT ISNULL(ISNULL(BEZEICHNUNG_VERTRAG,LANG),KURZ) AS LANG,TYP,  ISNULL(IST_AUSGANGSRECHNUNG,0) AS IST_AUSGANGSRECHNUNG , ISNULL(IST_WALDBESITZER,0) AS IST_WALDBESITZER  FROM T_KAT_ADRESS WHERE ISNULL(UNZULASSIG,0)=0 And ISNULL(IST_RECHNUNG,0)=1 ORDER BY LDNR")
         Dim cvermrec1 As ArrayList
         For cntV As Integer = 0 To tdta.Rows.Count - 1
             Dim ltyp1 As String = tdta.Rows(cntV).Item("TYP").ToString
