@@ -65,10 +65,17 @@ Partial Public Class F_A_Eingabe_PlichtN
         End If
     End Sub
 
+    Private mFontFett As Font
+    Private mFontNormal As Font
+
     Private Sub tlEingabe_NodeCellStyle(sender As Object, e As DevExpress.XtraTreeList.GetCustomNodeCellStyleEventArgs) Handles tlEingabe.NodeCellStyle
         Const pSubName As String = "tlEingabe_NodeCellStyle"
 
-        e.Appearance.Font = New Font(e.Appearance.Font, IIf(e.Node.HasChildren, FontStyle.Bold, FontStyle.Regular))
+        If mFontNormal Is Nothing OrElse e.Appearance.Font.Name <> mFontNormal.Name OrElse e.Appearance.Font.Size <> mFontNormal.Size Then
+            mFontFett = New Font(e.Appearance.Font, FontStyle.Bold)
+            mFontNormal = New Font(e.Appearance.Font, FontStyle.Regular)
+        End If
+        e.Appearance.Font = If(e.Node.HasChildren, mFontFett, mFontNormal)
     End Sub
 
     Private Sub bbiAlleEingabe_ItemClick(sender As Object, e As EventArgs) Handles bbiAlleEingabe.ItemClick
