@@ -211,9 +211,8 @@ Public Class F_A_HAB_Cursor
         Else
             e.Group.ItemLinks.Insert(e.InsertPosition, destItem)
         End If
-        ' The dragged source is taken to be the link selected in the other list. Disposing it
-        ' completes the move.
-        Me.nbcField_Sel.Groups(0).SelectedLink.Dispose()
+        ' The dragged link is the source. Disposing it completes the move.
+        srcItemLink.Dispose()
 
     End Sub
 
@@ -236,9 +235,8 @@ Public Class F_A_HAB_Cursor
         Else
             e.Group.ItemLinks.Insert(e.InsertPosition, destItem)
         End If
-        ' Same as in the reverse handler: the selected link of the available list is taken as the
-        ' dragged source.
-        Me.nbcFields_Alle.Groups(0).SelectedLink.Dispose()
+        ' Same as in the reverse handler: disposing the dragged link completes the move.
+        srcItemLink.Dispose()
 
     End Sub
 
@@ -493,7 +491,7 @@ Public Class F_A_HAB_Cursor
     End Sub
 
     Private Sub bOk_Click(sender As Object, e As EventArgs) Handles sbOk.Click
-        bolOK = True
+        bolOK = Me.cbeModelle.SelectedIndex > 0
 
         ' An index of 0 or below means no model is chosen. Setting DialogResult to None overrides
         ' the button's OK result, so the dialog stays open.
