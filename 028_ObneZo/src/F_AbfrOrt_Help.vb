@@ -87,7 +87,7 @@ Public Class F_AbfrOrt_Help
         End If
 
 
-        ' This overwrites any caption set earlier through ValueCaptionbOK or ValueCaptionbCancel.
+        ' Captions set earlier through ValueCaptionbOK or ValueCaptionbCancel replace these defaults.
         Select Case Language
             Case "GB"
                 bOK.Text = "OK"
@@ -96,6 +96,8 @@ Public Class F_AbfrOrt_Help
                 bOK.Text = "OK"
                 bCancel.Text = "Abbrechen"
         End Select
+        If _CaptionbOK IsNot Nothing Then bOK.Text = _CaptionbOK
+        If _CaptionbCancel IsNot Nothing Then bCancel.Text = _CaptionbCancel
         With gvHelp
             For i = 0 To _dt.Columns.Count - 1
                 Select Case _dt.Columns(i).ColumnName
@@ -199,6 +201,9 @@ Public Class F_AbfrOrt_Help
 
     Dim _ValueZoom As Integer
 
+    Private _CaptionbOK As String
+    Private _CaptionbCancel As String
+
     Private Sub GridHelp_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim _filter() As String
         Dim myRow As Integer
@@ -206,8 +211,8 @@ Public Class F_AbfrOrt_Help
         Dim findControl() As Control
         _filter = Split(_ValueID, ",")
         For i = 0 To UBound(_filter)
-            ' Each search starts at the handle of the previous result, beginning at 0.
-            myRow = gvHelp.LocateByDisplayText(myRow, gvHelp.Columns(0), _filter(i))
+            ' Each search starts at row handle 0.
+            myRow = gvHelp.LocateByDisplayText(0, gvHelp.Columns(0), _filter(i))
             If myRow <> Integer.MinValue Then
                 ' Any existing selection is cleared only on the first hit, so it stays when no
                 ' preset key is found.
@@ -288,12 +293,14 @@ Public Class F_AbfrOrt_Help
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)>
     Public WriteOnly Property ValueCaptionbOK As String
         Set(ByVal value As String)
+            _CaptionbOK = value
             bOK.Text = value
         End Set
     End Property
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)>
     Public WriteOnly Property ValueCaptionbCancel As String
         Set(ByVal value As String)
+            _CaptionbCancel = value
             bCancel.Text = value
         End Set
     End Property
