@@ -144,8 +144,9 @@ Partial Public Class F_Abschlagszahlung
             ' instead of adding to it.
             DorlaVex.C_Data.ExecuteSQL("DELETE FROM RECH_WAREN WHERE ID_RECH_KOPF = " & IdRechKopf & " AND ID_RECH_WAREN_ABSCHLAGSZAHLUNG IS NOT NULL")
 
-            ' Indexed by grid row. Zero marks a row that has no share yet.
+            ' Indexed by grid row. bolHatAnteil marks a row that already has its share.
             Dim dblAbschlagProWare(gvMain.RowCount - 1) As Decimal
+            Dim bolHatAnteil(gvMain.RowCount - 1) As Boolean
             Dim decRestAbschlag As Decimal = CType(Me.ucnAbschlagszahlung.Value, Decimal)
 
             ' The loop gives every chosen row an even share, capped at the row's own PREIS. Capped
@@ -159,8 +160,9 @@ Partial Public Class F_Abschlagszahlung
                 'Erste DurchgAng:
                 'jene die weniger wert sind als decAbschlagProWare  heben oder senken den decGesam und lassen somit decRestAbschlag  sinken
                 For row As Integer = 0 To gvMain.RowCount - 1
-                    If CBool(gvMain.GetRowCellValue(row, "AUSWAHL")) AndAlso dblAbschlagProWare(row) = 0 AndAlso gvMain.GetRowCellValue(row, "PREIS") < decAbschlagProWare Then
+                    If CBool(gvMain.GetRowCellValue(row, "AUSWAHL")) AndAlso Not bolHatAnteil(row) AndAlso gvMain.GetRowCellValue(row, "PREIS") < decAbschlagProWare Then
                         dblAbschlagProWare(row) = CType(gvMain.GetRowCellValue(row, "PREIS"), Decimal)
+                        bolHatAnteil(row) = True
                         bolMind1 = True
                         decRestAbschlag -= dblAbschlagProWare(row)
                         i -= 1
@@ -170,7 +172,7 @@ Partial Public Class F_Abschlagszahlung
                     If bolMind1 = False Then
                         'Rest aufteilen
                         For row As Integer = 0 To gvMain.RowCount - 1
-                            If CBool(gvMain.GetRowCellValue(row, "AUSWAHL")) AndAlso dblAbschlagProWare(row) = 0 Then
+                            If CBool(gvMain.GetRowCellValue(row, "AUSWAHL")) AndAlso Not bolHatAnteil(row) Then
                                 ' The last row takes whatever is left, so rounding cents land
                                 ' there and the shares add up exactly to the entered amount.
                                 ' Example: 100 over three rows gives 33.33, 33.33, 33.34.
