@@ -246,7 +246,10 @@ Partial Public Class F_Angebot
     ' pass when it is manual. A cancelled or empty input ends it. Numbers longer than 20
     ' characters are never written.
     While (Not bolManuell OrElse F.Run("", bbiAbschliessen.Caption, Text, "FILENAME")) AndAlso Text <> ""
-      If Text.Length > 20 Then Continue While
+      If Text.Length > 20 Then
+        If Not bolManuell Then Exit While
+        Continue While
+      End If
       ' Single quotes are doubled so the number can sit inside the SQL literal.
       tbl = C_Data.Table("SELECT ID FROM ANGEBOT_KOPF WHERE NUMMER= '" & Text.Replace("'", "''") & "'")
       If (tbl.Rows.Count = 0) Then
