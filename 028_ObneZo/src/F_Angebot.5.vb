@@ -212,7 +212,9 @@ Partial Public Class F_Angebot
         ' A model id rereads the layout from MODELS. Otherwise the stored layout text is applied
         ' unchanged, and it may be empty.
         If Not ID_Model = 0 Then
-            strFormat = C_Data.Table("SELECT MODEL FROM MODELS WHERE ID = " & ID_Model).Rows(0).Item(0).ToString
+            dt = C_Data.Table("SELECT MODEL FROM MODELS WHERE ID = " & ID_Model)
+            If dt.Rows.Count > 0 Then strFormat = dt.Rows(0).Item(0).ToString
+            dt = Nothing
         End If
         objArtikelEdit.ModelSet(strFormat)
     End Sub
