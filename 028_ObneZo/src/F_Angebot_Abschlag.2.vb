@@ -193,6 +193,7 @@ Partial Public Class F_Angebot_Abschlag
             ' Only IDs no grid row reused are left here. For example, 3 stored and 2 grid rows
             ' overwrite the first two and delete the third.
             For i As Integer = 0 To dtHab.Rows.Count - 1
+                ExecuteSQL("DELETE FROM ANGEBOT_HOLZ WHERE ID_ANGEBOT_HOLZ_ABSCHLAG = @ID", {ParBindInt32("ID", dtHab.Rows(i)(0))})
                 Table("DELETE FROM ANGEBOT_HOLZ_ABSCHLAG WHERE ID = " & dtHab.Rows(i)(0))
             Next
         End If
