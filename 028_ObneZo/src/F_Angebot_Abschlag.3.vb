@@ -53,7 +53,7 @@ Partial Public Class F_Angebot_Abschlag
             Case colABSCHLAG.Name, colME.Name, colText.Name
                 ' Empty type, value or text cells are marked only while bolSave is set.
                 If bolSave _
-                    And gvMain.GetDataRow(e.RowHandle)(e.Column.FieldName).ToString = "" Then
+                    AndAlso gvMain.GetDataRow(e.RowHandle)(e.Column.FieldName).ToString = "" Then
                     C_GridDX.ErrorCell(e, ErrorType.Critical, C_Loc.MeldungText("FE-GL-10"))
                 End If
             Case colBetrag.Name
