@@ -178,14 +178,14 @@ Partial Public Class F_Auftrag
 
     Private Sub gmcGMap_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ucMap.Map_MouseMove
         If IdAuftragKopf <> 0 AndAlso (e.Button = MouseButtons.Left And CurrentMarker IsNot Nothing And IsDraggingMarker) Then
-            Dim lCoordOld As C_CoordWGS84 = New C_CoordWGS84(uctGeoPositionLat.Value, uctGeoPositionLong.Value)
             CurrentMarker.Position = MapControl.FromLocalToLatLng(e.X, e.Y)
-            CurrentMarker.ToolTipText = lCoordOld.ToString
             ' The position fields follow the marker on each move while dragging.
             uctGeoPositionLat.Value = CurrentMarker.Position.Lat
             uctGeoPositionLong.Value = CurrentMarker.Position.Lng
-            uctGeoLat.Value = lCoordOld.Latitude_DMS
-            uctGeoLong.Value = lCoordOld.Longitude_DMS
+            Dim lCoord As C_CoordWGS84 = New C_CoordWGS84(uctGeoPositionLat.Value, uctGeoPositionLong.Value)
+            CurrentMarker.ToolTipText = lCoord.ToString
+            uctGeoLat.Value = lCoord.Latitude_DMS
+            uctGeoLong.Value = lCoord.Longitude_DMS
         End If
     End Sub
 
