@@ -222,7 +222,7 @@ C_Data.ParBindNVarCh("pAbwicklungsauswahl", 15, rgAbwicklung.Properties.Items(rg
                         "FROM T_QUASATOR " &
                     "LEFT JOIN ACL ON ACL.ID = T_QUASATOR.ID_ACL" &
                     IIf(bbiSpeichern.Enabled, " LEFT", " INNER") & " JOIN AUFTRAG_T_QUASATOR ON AUFTRAG_T_QUASATOR.ID_AUFTRAG_KOPF = " & IdAuftragKopf & " AND AUFTRAG_T_QUASATOR.ID_T_QUASATOR = T_QUASATOR.ID" &
-                    IIf(bbiSpeichern.Enabled, " WHERE ((T_QUASATOR.UNZULASSIG = 0 And ( T_QUASATOR.ID_ADR_WB = 0" & IdAdrWB() & " OR T_QUASATOR.ID_ADR_WB IS NULL  ) " & If(uchACLorg.ValueID <> "" And uchACLorg.ValueID <> "0", " AND " & Mid(C_Selection.ACL("T_QUASATOR", uchACLorg.ValueID), 6), "") & ") OR AUFTRAG_T_QUASATOR.ID Is NOT NULL)", "") &
+                    IIf(bbiSpeichern.Enabled, " WHERE ((T_QUASATOR.UNZULASSIG = 0 And ( T_QUASATOR.ID_ADR_WB = 0" & IdAdrWB() & " OR T_QUASATOR.ID_ADR_WB IS NULL  ) " & strFilterACL & If(uchACLorg.ValueID <> "" And uchACLorg.ValueID <> "0", " AND " & Mid(C_Selection.ACL("T_QUASATOR", uchACLorg.ValueID), 6), "") & ") OR AUFTRAG_T_QUASATOR.ID Is NOT NULL)", "") &
                     " ORDER BY GRP,T_QUASATOR.WO_KURZ"
 
                 gvAbwicklungData.GroupFormat = ColString("91") & ": {1} {2}"
@@ -275,7 +275,7 @@ C_Data.ParBindNVarCh("pAbwicklungsauswahl", 15, rgAbwicklung.Properties.Items(rg
         ' the database, so switching kinds and back keeps the user's picks. IDs are compared as
         ' strings.
         For i As Integer = 0 To alChange.Count - 1
-            If alChange.Item(i)(0) = rgAbwicklung.Properties.Items(rgAbwicklung.SelectedIndex).Value Then
+            If alChange.Item(i)(0) = If(rgAbwicklung.SelectedIndex = -1, "", rgAbwicklung.Properties.Items(rgAbwicklung.SelectedIndex).Value) Then
                 For l As Integer = 0 To tblData.Rows.Count - 1
                     If tblData.Rows(l)("ID").ToString = alChange.Item(i)(1).ToString Then
                         tblData.Rows(l)("CHK") = alChange.Item(i)(2)
