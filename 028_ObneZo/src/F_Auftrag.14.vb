@@ -61,6 +61,7 @@ Partial Public Class F_Auftrag
                 ' Despite its name, the variable holds the record ID from the ID column here, not
                 ' a grid row handle.
                 intFocusedRowHandle = CInt(gvAngebote.GetFocusedRowCellValue("ID").ToString)
+                Dim intDeletedID As Integer = intFocusedRowHandle
                 'Daten verknüpfung löschen?''
                 If C_MssgBox.Meldung("SI-GL-01", ucMssgBoxTyp.YesNo, "", "") <> MsgBoxResult.Yes Then
                     Exit Sub
@@ -92,7 +93,7 @@ Partial Public Class F_Auftrag
 
                 'OpenFile-Collection bereinigen 
                 For intCount As Integer = alOpenFile.Count - 1 To 0 Step -1
-                    If alOpenFile.Item(intCount)(2) = intFocusedRowHandle Then
+                    If alOpenFile.Item(intCount)(2) = intDeletedID Then
                         alOpenFile.Remove(alOpenFile.Item(intCount))
                     End If
                 Next intCount
@@ -105,6 +106,7 @@ Partial Public Class F_Auftrag
 
             Case xtpDokumente.Name
                 intFocusedRowHandle = CInt(gvDokumente.GetFocusedRowCellValue("ID").ToString)
+                Dim intDeletedID As Integer = intFocusedRowHandle
                 'Daten löschen?'
                 If C_MssgBox.Meldung("SI-GL-01", ucMssgBoxTyp.YesNo, "", "") <> MsgBoxResult.Yes Then
                     Exit Sub
@@ -130,7 +132,7 @@ Partial Public Class F_Auftrag
 
                 'OpenFile-Collection bereinigen
                 For intCount As Integer = alOpenFile.Count - 1 To 0 Step -1
-                    If alOpenFile.Item(intCount)(2) = intFocusedRowHandle Then
+                    If alOpenFile.Item(intCount)(2) = intDeletedID Then
                         alOpenFile.Remove(alOpenFile.Item(intCount))
                     End If
                 Next intCount
