@@ -85,7 +85,7 @@ Partial Public Class F_Auftrag
             ofdDatei.FileName = ""
             If ofdDatei.ShowDialog() = DialogResult.OK Then
                 For i As Integer = 0 To ofdDatei.FileNames.Length - 1
-                    Dim fs As New FileStream(ofdDatei.FileNames(i), FileMode.Open, FileAccess.Read)
+                    Using fs As New FileStream(ofdDatei.FileNames(i), FileMode.Open, FileAccess.Read)
                     Dim FI As New FileInfo(ofdDatei.FileNames(i))
                     ' The upper bound is Length - 1, so an empty file gives a zero-length array.
                     ' CInt throws OverflowException for files over Int32.MaxValue bytes.
@@ -102,6 +102,7 @@ Partial Public Class F_Auftrag
                         "@DOKUMENTE_NAME," & ID_User & " , " & ID_User & " , " &
                     "GETDATE() , GETDATE() ,  @DOKUMENT)", New SqlParameter() {C_Data.ParBindVarBinary("DOKUMENT", byteArray),
                         New SqlParameter("@DOKUMENTE_NAME", SqlDbType.NVarChar) With {.Value = FI.Name}})
+                    End Using
                 Next
                 ' The leading "0" keeps the WHERE clause valid if the ID text is empty. For
                 ' example, "0" & "57" gives "057", which is read as 57.
