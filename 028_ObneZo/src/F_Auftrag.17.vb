@@ -98,7 +98,7 @@ Partial Public Class F_Auftrag
                     End If
 
                 Case Is = "HAB_VERTRAG_KOPF_NUMMER"
-                    If (sender.GetRowCellValue(e.RowHandle, "HAB_VERTRAG_KOPF_ID").ToString() = "") AndAlso
+                    If (Not sender.GetRowCellValue(e.RowHandle, "HAB_VERTRAG_KOPF_ID").ToString() = "") AndAlso
                        (Not sender.GetRowCellValue(e.RowHandle, "HAB_ID_VERTRAG_KOPF_").ToString() = "") AndAlso
                        (Not sender.GetRowCellValue(e.RowHandle, "HAB_ID_VERTRAG_KOPF_").ToString() = Leer) Then
                         JalviVia.C_GridDX.ErrorCell(e, sender.GetRowCellValue(e.RowHandle, "HAB_ID_VERTRAG_KOPF_").ToString())
