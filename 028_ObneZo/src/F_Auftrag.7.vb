@@ -220,9 +220,9 @@ Partial Public Class F_Auftrag
         End Select
 
         'rpgVersandmodul
-        rpgVersandmodul.Visible = xtcAuftrag.SelectedTabPage.Name = xtpKalkulation.Name Or
+        rpgVersandmodul.Visible = (xtcAuftrag.SelectedTabPage.Name = xtpKalkulation.Name Or
                                                  xtcAuftrag.SelectedTabPage.Name = xtpAngebot.Name Or
-                                                 xtcAuftrag.SelectedTabPage.Name = xtpBestatigung.Name AndAlso C_VersandMail.IsModuleVisible()
+                                                 xtcAuftrag.SelectedTabPage.Name = xtpBestatigung.Name) AndAlso C_VersandMail.IsModuleVisible()
 
         ' Mail printing needs a stored header and is blocked while editing.
         bbiVersandMailDruck.Enabled = IdAuftragKopf > 0 And pValue
