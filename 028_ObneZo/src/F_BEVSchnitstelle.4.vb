@@ -153,9 +153,10 @@ Partial Public Class F_BEVSchnitstelle
         End If
 
         Try
-            Dim fs As New FileStream(tmpFilePath, FileMode.Create, FileAccess.Write)
-            fs.Write(b_Image, 0, b_Image.Length)
-            fs.Close()
+            Using fs As New FileStream(tmpFilePath, FileMode.Create, FileAccess.Write)
+                fs.Write(b_Image, 0, b_Image.Length)
+                fs.Close()
+            End Using
             C_PrintXtra.OpenFile(tmpFilePath)
         Catch ex As Exception
             C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & vbNewLine & "Path: " & tmpFilePath.ToString & vbNewLine & vbNewLine & ex.Message, ucMssgBoxTyp.Error, "", "")
@@ -176,9 +177,10 @@ Partial Public Class F_BEVSchnitstelle
             Dim tmpFilePath As String = Win.SelectedPath
             tmpFilePath = Path.Combine(tmpFilePath, "BEV_Data_" & int_ID_ABFRAGEN_KOPF & "_" & DateTime.Now.ToString("yyyyMMdd_HHmmss") & ".zip")
             Try
-                Dim fs As New FileStream(tmpFilePath, FileMode.Create, FileAccess.Write)
-                fs.Write(b_Files, 0, b_Files.Length)
-                fs.Close()
+                Using fs As New FileStream(tmpFilePath, FileMode.Create, FileAccess.Write)
+                    fs.Write(b_Files, 0, b_Files.Length)
+                    fs.Close()
+                End Using
                 C_PrintXtra.OpenFile(tmpFilePath)
             Catch ex As Exception
                 C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & vbNewLine & "Path: " & tmpFilePath.ToString & vbNewLine & vbNewLine & ex.Message, ucMssgBoxTyp.Error, "", "")
