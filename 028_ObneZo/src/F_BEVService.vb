@@ -69,7 +69,7 @@ Public Class F_BEVService
         lcPreisValue.Text = String.Format("{0:C2}", cBEVService.Price)
         peAbfrage.EditValue = cBEVService.PreviewImage
 
-        EnableButtons(True)
+        EnableButtons(Not bolReadOnly)
 
         'Dialog
         C_Position.LoadFormDX(Me)
