@@ -139,7 +139,8 @@ Partial Public Class F_BM
         End If
 
         'Vertrinfo anzeigen
-        objVertragInfo.Run(c_BM.GetVertragID(IdBM_Kopf))
+        IdVertragKopf = c_BM.GetVertragID(IdBM_Kopf)
+        objVertragInfo.Run(IdVertragKopf)
         ' -------------------------------------------------------------------
 
     End Sub
