@@ -122,7 +122,7 @@ Partial Class F_BM
         Me.rcBM.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcBM.ExpandCollapseItem, Me.bbiClose, Me.bbiInfo, Me.bbiDruckKunde, Me.bbiEmail, Me.bbiKundeAdr, Me.bbiEmailKunde, Me.bbiHIZ, Me.bbiDruckSpediteur, Me.bciGesperrt, Me.bbiAbschliessen, Me.bbiVertragChange, Me.bbiReportKundePreview, Me.bsiRepKundeTemplate, Me.bsiRepSpediteurTemplate, Me.bbiReportSpediteurPreview, Me.bbiEmailSpediteur, Me.bbiSyncNL, Me.bciNurUbersicht, Me.bbiMapErstellen, Me.bbiMapAllErstellen, Me.bbiKundeChange, Me.bbiExportEldat, Me.tgsEldat, Me.bbiVersandMailDruckKunde, Me.bbiVersandMailDruckKundeBckg, Me.bbiVersandMailDruckSpediter, Me.bbiVersandMailDruckSpediterBckg, Me.bbiZusTxt1Delete, Me.bbiZusTxt2Delete, Me.bbiFensterEinstellen, Me.bbiAlert, Me.bbiEUDR_Add, Me.bbiEUDR_Del, Me.bbiVertrag, Me.bbiEUDR_New})
         Me.rcBM.LargeImages = Me.svgImageLarge
         Me.rcBM.Location = New System.Drawing.Point(0, 0)
-        Me.rcBM.MaxItemId = 57
+        Me.rcBM.MaxItemId = 59
         Me.rcBM.Name = "rcBM"
         Me.rcBM.PageHeaderItemLinks.Add(Me.bbiInfo)
         Me.rcBM.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
@@ -603,7 +603,7 @@ Partial Class F_BM
         'bbiVersandMailDruckKundeBckg
         '
         Me.bbiVersandMailDruckKundeBckg.Caption = "VersandMailDruck Kunde Background$"
-        Me.bbiVersandMailDruckKundeBckg.Id = 47
+        Me.bbiVersandMailDruckKundeBckg.Id = 57
         Me.bbiVersandMailDruckKundeBckg.ImageOptions.ImageKey = "sendpdf"
         Me.bbiVersandMailDruckKundeBckg.ImageOptions.LargeImageKey = "sendpdf"
         Me.bbiVersandMailDruckKundeBckg.Name = "bbiVersandMailDruckKundeBckg"
@@ -619,7 +619,7 @@ Partial Class F_BM
         'bbiVersandMailDruckSpediterBckg
         '
         Me.bbiVersandMailDruckSpediterBckg.Caption = "VersandMailDruck Spediter Background$"
-        Me.bbiVersandMailDruckSpediterBckg.Id = 48
+        Me.bbiVersandMailDruckSpediterBckg.Id = 58
         Me.bbiVersandMailDruckSpediterBckg.ImageOptions.ImageKey = "sendpdf"
         Me.bbiVersandMailDruckSpediterBckg.ImageOptions.LargeImageKey = "sendpdf"
         Me.bbiVersandMailDruckSpediterBckg.Name = "bbiVersandMailDruckSpediterBckg"
