@@ -32,6 +32,8 @@ Partial Public Class F_BRIRIVO_Abgleich
 
         ValvaLia.WaitFormDialog.ShowForm(Me, ColString("311"), ColString("205"))
 
+        Try
+
         Fill_Hab_KOPF()
 
 
@@ -250,7 +252,9 @@ Partial Public Class F_BRIRIVO_Abgleich
 
         End With
 
+        Finally
         ValvaLia.WaitFormDialog.ForceClose()
+        End Try
 
 
 
@@ -312,7 +316,9 @@ Partial Public Class F_BRIRIVO_Abgleich
                     ' used.
                     Dim selRow As DataRow = dtDynamicCustomSQL.AsEnumerable.Where(Function(e) e.Field(Of Integer)("ID_LIEFERSCHEIN_DETAIL") = id).ToList.FirstOrDefault
 
-                    pDtDetailByRef.Rows(iRow)(tmpDynamicColumnName) = selRow.Item(dtDynamicCustomSQL.Columns(iColDyn).ColumnName)
+                    If selRow IsNot Nothing Then
+                        pDtDetailByRef.Rows(iRow)(tmpDynamicColumnName) = selRow.Item(dtDynamicCustomSQL.Columns(iColDyn).ColumnName)
+                    End If
 
                 Next iRow 'geht Datensätze durch.
 

@@ -579,4 +579,16 @@ Public Class LogistikJobsTests
         Assert.Equal({"1|6|30.0|P-1", "2|2|10.0|P-2"}, t.Cast(Of DataRow).Select(Function(r) r(0).ToString & "|" & CInt(r(1)) & "|" & CDec(r(2)).ToString("0.0", Globalization.CultureInfo.InvariantCulture) & "|" & r(3).ToString).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub DeliveryNoteReconciliation_ACustomerColumnGivenForOneLineOnly_ShownOnThatLine()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN (NUMMER, MENGE, IST_VORLAGE, IST_VORFRACHT) VALUES (N'LS-001', 40, 0, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO LIEFERSCHEIN_DETAIL (ID_LIEFERSCHEIN, MENGE, ORDNUNG, ID_AUFTRAG_KOPF) VALUES (1, 30, 1, 7), (1, 10, 2, 7)")
+        ' The customer's procedure gives a column of its own, for the note's first line only.
+        DorlaVex.C_Data.ExecuteSQL("UPDATE __procs SET body = REPLACE(body, 'FROM LIEFERSCHEIN_DETAIL WHERE', ', N''Eiche'' AS KLASSE FROM LIEFERSCHEIN_DETAIL WHERE LIEFERSCHEIN_DETAIL.ORDNUNG = 1 AND') WHERE name = 'cust_midetor_BRIRIVO_LIEFERSCHEIN_ABGLEICH_DETAIL_SEL'")
+        Dim shown As String = ""
+        InMain(Of Global.ObneZo.F_BRIRIVO_Abgleich)(Sub(main) Global.ObneZo.c_mdiRun.RunF_BRIRIVO_Abgleich(),
+            Sub(f) shown = String.Join("|", CType(M(f, "dsSource"), DataSet).Tables("DETAIL").Rows.Cast(Of DataRow).Select(Function(r) r("CUST_COL_2").ToString)))
+        Assert.Equal("Eiche|", shown)
+    End Sub
+
 End Class
