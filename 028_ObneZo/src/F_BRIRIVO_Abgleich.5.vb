@@ -309,8 +309,8 @@ Partial Public Class F_BRIRIVO_Abgleich
                             End If
                         Next
                     End If
+                    gvLFS.EndDataUpdate()
             End Select
-            gvLFS.EndDataUpdate()
         End If
     End Sub
 
