@@ -61,7 +61,7 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
             EnableButtons(IdAnlieferBestaetig <> 0)
         End If
         If IdAnlieferBestaetig = 0 Then
-            ucControlsALB.uctNummer.Focus()
+            Me.ActiveControl = ucControlsALB.uctNummer
         Else
             rcTA.Focus()
         End If
@@ -248,9 +248,10 @@ Partial Public Class F_BRIRIVO_Anlieferbestatig
         ucEudrData.Close()
 
         LanviVo.C_Position.SaveFormDX(Me, ucEudrData.Grid)
+        ' A record opened editable releases its lock here: Run took it for the modal path,
+        ' c_mdiRun before RunMDI for the MDI path.
+        If bolReadonly = False Then LanviVo.C_Lock.LockOff("ID_ANLIEFERBESTAETIGUNG", IdAnlieferBestaetig)
         If bolModal = False Then
-            ' Only a record opened editable in MDI mode releases its lock here.
-            If bolReadonly = False Then LanviVo.C_Lock.LockOff("ID_ANLIEFERBESTAETIGUNG", IdAnlieferBestaetig)
             CalbeTra.c_mdi.MDIFormClose(Me.Handle, bolChange, IdAnlieferBestaetig)
         End If
     End Sub

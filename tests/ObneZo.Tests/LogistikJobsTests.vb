@@ -252,6 +252,19 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub DeliveryConfirmation_OpenedInTheWorkAreaOrAsADialog_ReleasesItsLockWhenClosed()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANLIEFERBESTAETIGUNG (NUMMER, IST_VORLAGE) VALUES (N'DC-001', 0)")
+        Dim locks As Func(Of Integer) = Function() DorlaVex.C_Data.Table("SELECT ID FROM LOCK_USERS WHERE ID_ANLIEFERBESTAETIGUNG = 1").Rows.Count
+        Dim held As New List(Of Integer)
+        InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 1, Sub(f) held.Add(locks()))
+        held.Add(locks())
+        ' As a link from another record opens it: C_Module.RunModalForm, a dialog.
+        InMain(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)(Sub(m) Global.ObneZo.C_Module.RunModalForm(1, "ANLIEFERBESTAETIGUNG"), Sub(f) held.Add(locks()))
+        held.Add(locks())
+        Assert.Equal("1 0 1 0", String.Join(" ", held))
+    End Sub
+
+    <Fact>
     Public Sub DeliveryConfirmation_CtrlInTheCustomerField_ShowsTheSearchWithTheCustomersCategoryTicked()
         NumberFormat("ANLIEFERBESTAETIGUNG", "DC-XXX")
         ' The customer category stands for the logistics address kind customer (1); the dealer's does not.
