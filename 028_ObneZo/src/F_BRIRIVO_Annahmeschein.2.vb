@@ -76,7 +76,7 @@ Partial Public Class F_BRIRIVO_Annahmeschein
 
         ' A new slip starts with focus in the header input. An existing one starts on the ribbon.
         If Me.IdAnnahmeSchein = 0 Then
-            Me.ucControlsAN.uchTA.Focus()
+            Me.ActiveControl = Me.ucControlsAN.uchTA
         Else
             Me.rcAN.Focus()
         End If
