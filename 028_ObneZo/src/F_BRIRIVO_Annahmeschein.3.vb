@@ -474,7 +474,7 @@ Partial Public Class F_BRIRIVO_Annahmeschein
 		Else
 			EnableButtons(True)
 
-			If xtcAnnahmeschein.SelectedTabPage.Name = xtpZert.Name Then
+			If xtcData.SelectedTabPage.Name = xtpZert.Name Then
 				ucZert.RefreshGrid()
 			Else
 				RefreshData()
