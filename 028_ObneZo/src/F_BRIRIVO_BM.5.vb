@@ -368,6 +368,7 @@ Partial Public Class F_BRIRIVO_BM
         If bolEdit Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
     End Sub
 
     Private Sub bbiSollmengeLiefer_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSollmengeLiefer.ItemClick
@@ -416,6 +417,7 @@ Partial Public Class F_BRIRIVO_BM
         If bolEdit Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
     End Sub
 
     Private Sub bbiInfo_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiInfo.ItemClick
