@@ -95,7 +95,7 @@ Partial Public Class F_BRIRIVO_BM
 
     Private Sub bbiBildExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiBildExport.ItemClick
         Dim bol As Boolean = False
-        Dim dlg As SaveFileDialog
+        Dim dlg As SaveFileDialog = Nothing
         Dim strExp As String = ""
         Dim strFileName As String = "Bild_" & Date.Now.ToString("yyyyMMdd_HHmmss") & ".jpg"
 
@@ -120,7 +120,7 @@ Partial Public Class F_BRIRIVO_BM
 
             If dlg.ShowDialog() = DialogResult.OK Then
                 strExp = dlg.FileName()
-                peBilder.Image.Save(strExp)
+                peBilder.Image.Save(strExp, System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
 
             ' strExp stays empty when the dialog is cancelled, so the open prompt only follows a
@@ -133,6 +133,10 @@ Partial Public Class F_BRIRIVO_BM
 
         Catch ex As Exception
             C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & ex.Message, ucMssgBoxTyp.Critical, "", "")
+        Finally
+            If dlg IsNot Nothing Then
+                dlg.Dispose()
+            End If
         End Try
     End Sub
     Private Sub bbiSenden_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiSenden.ItemClick
