@@ -121,7 +121,7 @@ Partial Public Class F_BRIRIVO_EmailSend
         ' DATUM_SEND is set only on success, while IST_VERARBEITET is set either way. Quotes in
         ' the error text are doubled and the text is cut to 4000 characters. The "0" prefix keeps
         ' the literal numeric, so 57 becomes "057".
-        ExecuteSQL("UPDATE JALVEVIA_MAIL_QUEUE SET DATUM_ANDERUNG = GETDATE() , IST_VERARBEITET=1 , DATUM_SEND =" & If(pIsOk, "GETDATE()", "NULL") & ", FEHLER =" & If(pFehler = "", "NULL", "'" & Strings.Left(Replace(pFehler, "'", "''"), 4000) & "'") & " WHERE ID=0" & pIdLog)
+        ExecuteSQL("UPDATE JALVEVIA_MAIL_QUEUE SET DATUM_ANDERUNG = GETDATE() , IST_VERARBEITET=1 , DATUM_SEND =" & If(pIsOk, "GETDATE()", "NULL") & ", FEHLER =" & If(pFehler = "", "NULL", "'" & Replace(Strings.Left(pFehler, 4000), "'", "''") & "'") & " WHERE ID=0" & pIdLog)
         If dtEmail.Rows.Count > 0 Then
             Dim dtRow As DataRow = (From r In dtEmail Where r.Item("ID") = pIdLog Select r).FirstOrDefault
             If dtRow IsNot Nothing Then
