@@ -139,7 +139,7 @@ Partial Public Class F_BRIRIVO_EmailSend
     gvData.RefreshRow(GetRowHandleByID(currID))
     pcStatus.PerformStep()
     pcStatus.Update()
-    Me.Text = CStr(lastProgress) & "/" & CStr(dtEmail.Rows.Count) & "       " & ColString("3160")
+    Me.Text = CStr(lastProgress + 1) & "/" & CStr(dtEmail.Rows.Count) & "       " & ColString("3160")
     System.Windows.Forms.Application.DoEvents()
 
     Return 1
