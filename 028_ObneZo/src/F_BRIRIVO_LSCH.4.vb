@@ -452,9 +452,9 @@ Partial Public Class F_BRIRIVO_LSCH
         If System.IO.File.Exists(sfileStor) Then
             Dim s As System.IO.FileStream = New IO.FileStream(sfileStor, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim fiDoc As New System.IO.FileInfo(sfileStor)
-            ' A VB array declaration gives the upper index, so the buffer holds s.Length + 1
-            ' bytes. For a 1000-byte file that is 1001 bytes, and the last one stays 0.
-            Dim bytArrDoc(CInt(s.Length)) As Byte
+            ' A VB array declaration gives the upper index, so the bound is s.Length - 1 and the
+            ' buffer holds exactly s.Length bytes. For a 1000-byte file that is 1000 bytes.
+            Dim bytArrDoc(CInt(s.Length) - 1) As Byte
             s.ReadExactly(bytArrDoc, 0, CInt(s.Length))
             s.Close()
             ' The "0" prefix keeps the SQL text numeric: ID 57 gives "ID =057".
