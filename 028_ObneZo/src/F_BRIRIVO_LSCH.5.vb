@@ -195,6 +195,9 @@ Partial Public Class F_BRIRIVO_LSCH
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-AD-07{" & vbCrLf & "}{" & ex.Message & "}",, "", "")
                 End Try
+            Else
+                peBilder.Tag = ""
+                peBilder.EditValue = Nothing
             End If
         End If
         Dr = Nothing
@@ -289,8 +292,9 @@ Partial Public Class F_BRIRIVO_LSCH
             With sfdSave
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     strfilename = .FileName()
-                    peBilder.Image.Save(.FileName())
+                    peBilder.Image.Save(.FileName(), System.Drawing.Imaging.ImageFormat.Jpeg)
                 End If
+                .Dispose()
             End With
             If strfilename <> "" Then
                 If C_MssgBox.Meldung("SI-G1-04", ucMssgBoxTyp.JaNein,, "") = vbYes Then
