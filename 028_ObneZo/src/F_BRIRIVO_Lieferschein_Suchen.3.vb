@@ -9,6 +9,7 @@ Partial Public Class F_BRIRIVO_Lieferschein_Suchen
     Private Sub RefreshData()
 
         WaitFormDialog.ShowForm(Me, ColString("311"), ColString("205"))
+        Try
 
         ' A new DataSet on every refresh lets the table names and the "Detail" relation be added
         ' again without clashing with the previous load.
@@ -166,7 +167,9 @@ Partial Public Class F_BRIRIVO_Lieferschein_Suchen
                 End Select
             Next
         End With
-        WaitFormDialog.CloseForm()
+        Finally
+            WaitFormDialog.CloseForm()
+        End Try
     End Sub
 
 
