@@ -39,7 +39,7 @@ Public Class F_BRIRIVO_SubTransport
     End Sub
     Private Sub uchTransporteur_ValuePressCtrl() Handles uchTransporteur.ValuePressCtrl
         Dim FA As New F_Adresse_Suchen
-        If FA.Run(uchTransporteur.ValueID, "ADR_JALVEVIA_6_HELP", 0) Then uchTransporteur.ValuePressCtrlOK = "ID"
+        If FA.Run(uchTransporteur.ValueID, "ADR_JALVEVIA_6_HELP", C_SharedData.ID_ACL) Then uchTransporteur.ValuePressCtrlOK = "ID"
         FA.Dispose()
     End Sub
     Private Sub uchFahrer_ValueDataSource() Handles uchFahrer.ValueDataSource
