@@ -384,7 +384,7 @@ Partial Public Class F_BRIRIVO_TA
             'Image speichern
             Dim map_FileStream As New FileStream(map_File_path, FileMode.Open, FileAccess.Read)
             Dim pFile As New FileInfo(map_File_path)
-            Dim map_Bytes(CInt(map_FileStream.Length)) As Byte
+            Dim map_Bytes(CInt(map_FileStream.Length) - 1) As Byte
             map_FileStream.ReadExactly(map_Bytes, 0, CInt(map_FileStream.Length))
             map_FileStream.Close()
             C_Data.ExecuteSQL("UPDATE TRANSPORTAUFTRAG SET  MAP = @MAP, MAP_FILE = @DOKUMENT_FILE WHERE ID =0" & IdTranspAuftrag, C_Data.ParBindNVarCh("@MAP", map_File_name.Length, map_File_name), C_Data.ParBindVarBinary("@DOKUMENT_FILE", map_Bytes))
