@@ -115,9 +115,8 @@ Partial Public Class F_BRIRIVO_TA_Anderung
             arlFields.Add(New Object() {ucdAbfuhrBis, "", "TRANSPORTAUFTRAG.DATUM_BIS", 5})
         End If
 
-        ' Both time editors follow the lock of ucdAbfuhrBis only. The lock of ucdAbfuhrVon has no
-        ' effect on them.
-        teDatumVon.Enabled = (Not ucdAbfuhrBis.ValueLock)
+        ' Each time editor follows the lock of its own date control.
+        teDatumVon.Enabled = (Not ucdAbfuhrVon.ValueLock)
         teDatumBis.Enabled = (Not ucdAbfuhrBis.ValueLock)
 
         If uccImmerBefahrbar.ValueLock = False Then
