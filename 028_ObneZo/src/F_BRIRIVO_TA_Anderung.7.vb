@@ -126,7 +126,7 @@ Partial Public Class F_BRIRIVO_TA_Anderung
                         ' them blank instead of showing the position of an earlier notice.
                         uctGeoPositionLat.Value = ""
                         uctGeoPositionLong.Value = ""
-                        If dt.Rows(0)("LATITUDE").ToString <> "" Or dt.Rows(0)("LONGITUDE").ToString <> "" Then
+                        If dt.Rows(0)("LATITUDE").ToString <> "" AndAlso dt.Rows(0)("LONGITUDE").ToString <> "" Then
                             Dim GeoData = New C_GeoData(C_Optionen.GetNumber("STANDART_SRID"))
                             ' The stored coordinates are converted from the row's own SRID to
                             ' WGS84 before they are shown.
