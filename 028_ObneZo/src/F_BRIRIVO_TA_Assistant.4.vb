@@ -85,6 +85,11 @@ Partial Public Class F_BRIRIVO_TA_Assistant
         beiDatumBis.Tag = False
     End Sub
     Private Sub CheckDatumVON()
+        ' An empty Bis is refilled from Von the same way CheckDatumBIS does it.
+        If beiDatumBis.EditValue Is Nothing Then
+            CheckDatumBIS()
+            Exit Sub
+        End If
         ' Same guard as in CheckDatumBIS, so setting Von here does not call CheckDatumBIS again.
         beiDatumVon.Tag = True
         Dim mDatumBis As Date = CDate(beiDatumBis.EditValue)
