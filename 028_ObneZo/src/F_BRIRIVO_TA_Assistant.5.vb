@@ -205,11 +205,12 @@ Partial Public Class F_BRIRIVO_TA_Assistant
             gvData.Columns.Clear()
 
             ' GENERAL::Aktualisiere Spalten speziell im node
-            Dim LvSpaltenOld = tlIZ.FocusedNode.Tag
+            ' Without a focused node the list is rebuilt empty, with the chosen columns.
+            Dim LvSpaltenOld = If(tlIZ.FocusedNode Is Nothing, "", tlIZ.FocusedNode.Tag)
             ' The node's Tag is captured before the refresh and written back after it, so the node
             ' keeps that value whatever the refresh does to it.
             RefreshListView(LvSpaltenOld)
-            tlIZ.FocusedNode.Tag = LvSpaltenOld
+            If tlIZ.FocusedNode IsNot Nothing Then tlIZ.FocusedNode.Tag = LvSpaltenOld
 
         End If
 
