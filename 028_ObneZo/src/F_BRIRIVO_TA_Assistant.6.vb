@@ -91,7 +91,7 @@ Partial Public Class F_BRIRIVO_TA_Assistant
                     arrSQL.Add("SELECT " & Tag & " FROM " & IzSelIdField & " WHERE " & where)
                 Else
                     Dim bolIz As Boolean
-                    For i As Integer = 0 To gvData.DataRowCount - 1
+                    For i As Integer = 0 To gvData.RowCount - 1
                         ' Negative handles, such as group rows, are never taken.
                         If gvData.GetVisibleRowHandle(i) < 0 Then
                             bolIz = False
