@@ -286,7 +286,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
 				' The count is always rounded up, so 50 t at 25 t per truck gives 2 trucks and 51
 				' t gives 3.
-				vCountTA = System.Math.Ceiling(vTonnen / vMenge_Freigabe)
+				vCountTA = If(vMenge_Freigabe = 0, 0, System.Math.Ceiling(vTonnen / vMenge_Freigabe))
 				vgvBM.SetRowCellValue(e.RowHandle, "VALUE_STK", If(vCountTA = 0, DBNull.Value, vCountTA))
 
 				UpdateParentValue(vgvBM, e.RowHandle)
@@ -403,8 +403,8 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 				gvVertrag.SetRowCellValue(i, "AUSWAHL", DBNull.Value)
 			End If
 
-			gvVertrag.Tag = False
 		Next
+		gvVertrag.Tag = False
 	End Sub
 
 #Region "gvMill"
