@@ -35,8 +35,8 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
             If CDec(ucnBetriebTimeVon.Value) >= CDec(ucnBetriebTimeBis.Value) Then
                 C_MssgBox.Meldung("FE-G1-41" & "{" & ucnBetriebTimeBis.ValueCaption & "}" & "{" & ucnBetriebTimeVon.ValueCaption & "}", ucMssgBoxTyp.WARNING, "", "")
                 ' When the start is not before the end, the start is moved to one hour before the
-                ' end; end 6 with start 8 gives start 5.
-                ucnBetriebTimeVon.Value = CStr(CDec(ucnBetriebTimeBis.Value) - 1)
+                ' end, but not below 0; end 6 with start 8 gives start 5.
+                ucnBetriebTimeVon.Value = CStr(Max(0D, CDec(ucnBetriebTimeBis.Value) - 1))
             End If
         End If
 
