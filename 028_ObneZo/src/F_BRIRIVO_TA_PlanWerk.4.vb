@@ -155,6 +155,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
             Next
 
         Catch ex As Exception
+            WaitFormDialog.CloseForm()
             C_MssgBox.ucMssgBox("Relation Error: Ungültige Datenquelle" & vbNewLine & ex.Message, ucMssgBoxTyp.UnterbruchFehler, "", "")
             Exit Sub
         End Try
