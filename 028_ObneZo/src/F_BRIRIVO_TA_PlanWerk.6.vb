@@ -61,7 +61,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
         Dim iTimeSlotCount As Integer = 0
         ' For example, hours 6 to 18 with 30-minute slots give 12 * 60 / 30 = 24 columns per day,
         ' or 168 for the week. A slot of 0 or less creates no slot columns.
-        If pD_TimeSlot > 0 Then iTimeSlotCount = iCountColumn * 60 / pD_TimeSlot
+        If pD_TimeSlot > 0 Then iTimeSlotCount = iCountColumn * 60 \ pD_TimeSlot
 
         Dim dtDate As Date = Now
 
@@ -202,8 +202,9 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
                         .ColumnEdit = C_GridDX.FormatColNum("##0.00")
 
                         Dim sDatumTime As Date = Date.ParseExact(Replace(.FieldName, "COL_VALUE_", ""), "yyyyMMdd_HHmmss", Nothing)
-                        Dim sVon As String = c_format.to_string(Strings.Right(sDatumTime.Hour, 2), "00")
-                        Dim sBis As String = c_format.to_string(sDatumTime.Hour + pD_TimeSlot / 60, "00")
+                        Dim sVon As String = If(sDatumTime.Minute = 0, c_format.to_string(Strings.Right(sDatumTime.Hour, 2), "00"), sDatumTime.ToString("HH:mm"))
+                        Dim iBisMin As Integer = sDatumTime.Hour * 60 + sDatumTime.Minute + pD_TimeSlot
+                        Dim sBis As String = If(iBisMin Mod 60 = 0, (iBisMin \ 60).ToString("00"), (iBisMin \ 60).ToString("00") & ":" & (iBisMin Mod 60).ToString("00"))
 
                         .Caption = sVon & "-" & sBis
 
