@@ -14,7 +14,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 											  pD_HourBis As Integer)
 
 		Dim dAA As New ArrayList
-		Dim fGuidFormula As Func(Of Integer, String) = Function(dx As Integer) String.Format("[COL_VALUE_{0}]", dx)
+		Dim fGuidFormula As Func(Of Integer, String) = Function(dx As Integer) String.Join(" + ", (From a As Object() In dAA.Cast(Of Object())() Where CInt(a(0)) = dx Select String.Format("IsNull([{0}], 0)", a(1))).DefaultIfEmpty("0"))
 
 		' Seed SELECT with zeros, so the union has at least one branch even when BM is missing or
 		' empty.
@@ -67,12 +67,12 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 		" LEFT JOIN SW_HARMONIEGRAMM_KOPF ON SW_HARMONIEGRAMM_KOPF.ID = 0" & pIdSW_HarmoniegrammKopf)
 
 		' Number of slots per day. For example, hours 6 to 22 with 60-minute slots gives 16 slots,
-		' and with 90-minute slots 960/90 = 10.67 rounds to 11. A slot length of zero or less
+		' and with 90-minute slots 960/90 gives 10 whole slots. A slot length of zero or less
 		' gives no slot columns.
 		Dim dFuhren_Full = (pD_HourBis - pD_HourVon)
 		Dim dimTimeSlots = 0
 		If pD_TimeSlot > 0 Then
-			dimTimeSlots = CInt((dFuhren_Full * 60) / pD_TimeSlot)
+			dimTimeSlots = (dFuhren_Full * 60) \ pD_TimeSlot
 		End If
 
 
@@ -143,6 +143,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 					fDataMain.Rows(Ix)(vFieldName) = fValue(Jx)("FUHREN")
 				End If
 			Next
+			If fValue.Count > 0 Then fDataMain.Rows(Ix)("VALUE_SUM") = dZone_Value
 		Next
 
 		fDataMain.TableName = "HARM"
@@ -159,7 +160,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
 		gcHarm.DataSource = fDataMain
 		' Seven unbound day columns, one per day index 0–6. For example, fGuidFormula(2) yields
-		' the expression "[COL_VALUE_2]".
+		' the sum of that day's slot columns, with empty cells counted as 0.
 		If gvHarm.Columns("CALC_SOLL_DAY_0") Is Nothing Then
 			gvHarm.Columns.Add(
 				New DevExpress.XtraGrid.Columns.GridColumn With {
@@ -275,10 +276,11 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 							.ColumnEdit = JalviVia.C_GridDX.FormatColNum("##0.00")
 
 							Dim vDateTime = DateTime.ParseExact(Replace(.FieldName, "COL_VALUE_", ""), "yyyyMMdd_HHmmss", Nothing)
-							Dim vFromHour = CalbeTra.c_format.to_string(Strings.Right(vDateTime.Hour, 2), "00")
-							' End hour is the start hour plus the slot length in hours, e.g. 8 +
-							' 60/60 = 9. Minutes are not shown.
-							Dim vToHour = CalbeTra.c_format.to_string(vDateTime.Hour + (pD_TimeSlot / 60), "00")
+							Dim vFromHour = If(vDateTime.Minute = 0, CalbeTra.c_format.to_string(Strings.Right(vDateTime.Hour, 2), "00"), vDateTime.ToString("HH:mm"))
+							' End is the start plus the slot length, e.g. 8 + 60 minutes gives 09 and
+							' 08:30 + 30 minutes gives 09; minutes are shown only when not 0.
+							Dim vToMin = vDateTime.Hour * 60 + vDateTime.Minute + pD_TimeSlot
+							Dim vToHour = If(vToMin Mod 60 = 0, (vToMin \ 60).ToString("00"), (vToMin \ 60).ToString("00") & ":" & (vToMin Mod 60).ToString("00"))
 							.Caption = vFromHour & "-" & vToHour
 
 							' Monday maps to 0 and Sunday to 6. The .NET DayOfWeek values have
@@ -343,15 +345,15 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 		Dim fData_Min As DataTable = DorlaVex.C_Data.Table(
 			"SELECT MIN(DATUM_VON) DATUM_VON from SW_HARMONIEGRAMM" &
 			" WHERE ID_SW_HARMONIEGRAMM_KOPF =0" & pIdSourceWeek)
-		If fData_Min.Rows.Count > 0 Then
+		If fData_Min.Rows.Count > 0 AndAlso Not IsDBNull(fData_Min.Rows(0)("DATUM_VON")) Then
 			dDateToCoppy = fData_Min.Rows(0)("DATUM_VON")
 		End If
 		fData_Min = Nothing
 
 
-		' Day shift from the source week's earliest entry to GetDatumLieferVon. A source one week
-		' earlier gives 7, and each entry keeps its time of day.
-		Dim dDayDiff = DateDiff(DateInterval.Day, dDateToCoppy, GetDatumLieferVon)
+		' Day shift from the source week's earliest entry to GetDatumLieferVon, rounded up to whole
+		' weeks. A source one week earlier gives 7, and each entry keeps its time of day.
+		Dim dDayDiff = CLng(Math.Ceiling(DateDiff(DateInterval.Day, dDateToCoppy, GetDatumLieferVon) / 7)) * 7
 
 
 		Dim strSQL = "SELECT HK.ID, HK.BETRIEBSZEIT_VON, HK.BETRIEBSZEIT_BIS, HK.ZEITFENSTER " &
