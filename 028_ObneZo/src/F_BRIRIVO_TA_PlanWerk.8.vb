@@ -95,7 +95,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
                     ' Quantities follow the same rule: released plus already dispatched.
                     Dim _Menge As Decimal = If(IsDBNull(dt.Rows(i).Item("MENGE_FREIG_ABFRACHT")), Decimal.Zero, CDec(dt.Rows(i).Item("MENGE_FREIG_ABFRACHT"))) +
                             If(IsDBNull(dt.Rows(i).Item("BEREITS_SUMME_DISPO")), Decimal.Zero, CDec(dt.Rows(i).Item("BEREITS_SUMME_DISPO")))
-                    Dim _TransportTyp As Integer = dt.Rows(i).Item("TRANSPORTMITTEL_TYP").ToString
+                    Dim _TransportTyp As Integer = If(dt.Rows(i).Item("TRANSPORTMITTEL_TYP").ToString = "", -1, CInt(dt.Rows(i).Item("TRANSPORTMITTEL_TYP").ToString))
                     '-------------------------------------------------------------------------
                     _IDs.Add(New Decimal() {_IdHS,
                                             _IdNat,
