@@ -101,11 +101,12 @@ Public Class F_BRIRIVO_TA_Vorlage
         If Not ucControlsFrei.CheckData() Then Exit Sub
 
         '========================================================== Savedaten OK Speichern Anfang
-        ID_TransAuft = ucControlsTA.SaveData()
+        Dim newID As Integer = ucControlsTA.SaveData()
 
         ' A returned ID of 0 means the header was not saved; the form stays in edit mode and the
         ' free data is not written.
-        If ID_TransAuft = 0 Then Exit Sub
+        If newID = 0 Then Exit Sub
+        ID_TransAuft = newID
 
 
         ' The free data is saved after the header because a new record gets its ID only from
