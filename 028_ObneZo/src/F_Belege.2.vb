@@ -51,7 +51,7 @@ Partial Public Class F_Belege
         '---
         Dim dt As DataTable = DorlaVex.C_Data.Table($"SELECT UNZULASSIG FROM BELEGE_KOPF WHERE ID = {IdBelegeKopf}")
         ' With no row, for example for a new voucher with ID 0, the title stays unchanged.
-        If dt.Rows.Count > 0 AndAlso CBool(dt.Rows(0)("UNZULASSIG")) Then
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)("UNZULASSIG")) AndAlso CBool(dt.Rows(0)("UNZULASSIG")) Then
 
             Me.Text = Me.Text & " [" & CStr(ColString("1699")) & "]"
         End If

@@ -267,6 +267,19 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Belege_Existing_WithoutTheInvalidFlag_Opens()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, BELEGART, RECHNUNG_BETRAG, ID_ACL, UNZULASSIG) VALUES (N'B-1', N'1', 80, 1, NULL)")
+        Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "BELEGE", 1, False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_Belege)().SingleOrDefault()
+        Try
+            Assert.True(f IsNot Nothing, Messages())
+            Assert.Equal("B-1", M(f, "uctNummer").Value)
+        Finally
+            f?.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub F_Angebot_GoodsPositionFromTheCatalogue_Saved_TheSumsAndTaxComputed()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, PROZENT, LDNR) VALUES (N'10', 10, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG) VALUES (N'Stk', N'Stück')")
