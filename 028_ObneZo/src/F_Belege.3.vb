@@ -287,6 +287,7 @@ Partial Public Class F_Belege
                 '  Kontrolle, ob die Position bereits Abgerechnet wurde
 
                 Dim tmp As DataTable
+                If gvBelegKLR.FocusedRowHandle < 0 Then Exit Sub
                 ' Requires a focused data row because its ID is read directly. The RECH_KOPF.ID IS
                 ' NOT NULL filter keeps only lines linked to an invoice through RECH_WAREN, so any
                 ' row returned means the line is already invoiced.
