@@ -472,7 +472,7 @@ Partial Public Class F_Belege
                 ' The chosen catalog item supplies the default unit and VAT rate for the line.
                 dtb = C_Data.Table("wfp_WARENKATALOG_SEL", {C_Data.ParBindInt32("ID_WARENKAT", uchWarenkatalog.ValueID)})
 
-                If dtb.Rows.Count = 0 Then Exit Sub
+                If dtb.Rows.Count = 0 Then objForm.Dispose() : Exit Sub
 
                 dtr = dtb.Rows(0)
 
