@@ -466,12 +466,12 @@ Partial Public Class F_Belege
             ' A file left from an earlier open is removed before the new content is written.
             If IO.File.Exists(filePath) Then IO.File.Delete(filePath)
 
-            Dim fs1 As IO.FileStream = New IO.FileStream(filePath, IO.FileMode.Create, IO.FileAccess.Write)
+            Using fs1 As IO.FileStream = New IO.FileStream(filePath, IO.FileMode.Create, IO.FileAccess.Write)
 
-            ' UBound is the last index, so this writes one byte less than the stored length. For a
-            ' value stored by bbiDocNeu that drops exactly the extra trailing byte.
-            fs1.Write(Dokument, 0, UBound(Dokument))
-            fs1.Close()
+                ' UBound is the last index, so this writes one byte less than the stored length. For a
+                ' value stored by bbiDocNeu that drops exactly the extra trailing byte.
+                fs1.Write(Dokument, 0, UBound(Dokument))
+            End Using
             C_PrintXtra.OpenFile(filePath)
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GL-66{" & filePath & "}{" & vbCrLf & ex.ToString & "}")
