@@ -19,17 +19,18 @@ Partial Public Class F_Belege
         Try
             C_Data.ExecuteSQL("DELETE FROM BELEGE_KOPF_ANHANGE WHERE ID = @ID", C_Data.ParBindInt32("ID", ID))
             C_Data.Commit()
-            ' The grid row is removed only after the commit, so a failed delete leaves it visible.
-            gvKopfDoc.GetFocusedDataRow().Delete()
-            Application.DoEvents()
-            ' Called directly with Nothing arguments to refresh or clear the preview for the newly
-            ' focused row. The handler ignores both arguments.
-            gvKopfDoc_FocusedRowChanged(Nothing, Nothing)
-            bolChange = True
         Catch ex As Exception
             C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Fehler, "", "")
             C_Data.Rollback()
+            Exit Sub
         End Try
+        ' The grid row is removed only after the commit, so a failed delete leaves it visible.
+        gvKopfDoc.GetFocusedDataRow().Delete()
+        Application.DoEvents()
+        ' Called directly with Nothing arguments to refresh or clear the preview for the newly
+        ' focused row. The handler ignores both arguments.
+        gvKopfDoc_FocusedRowChanged(Nothing, Nothing)
+        bolChange = True
 
     End Sub
 
