@@ -87,6 +87,7 @@ Partial Public Class F_BenutzerN
 
         Call Me.ShowDialog()
 
+        pIdUsersByRef = pIdUsers
         Run = bolChange
     End Function
 

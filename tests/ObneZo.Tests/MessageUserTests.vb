@@ -142,8 +142,10 @@ Public Class MessageUserTests
         password.Dispose()
         Dim right = DorlaVex.C_Data.Table("SELECT T.SCHREIBEN FROM USERS_TREEVIEW T INNER JOIN USERS U ON U.ID = T.ID_USERS WHERE U.KURZ = N'FOE' AND T.TREEVIEW = N'ADR'").Rows.Cast(Of System.Data.DataRow)().Single()
         Assert.True(CBool(right("SCHREIBEN")))
+        Assert.Equal(CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0)), id) ' the new user's ID, for the list to select it
 
         ' Another new user under the same short name is refused with its message.
+        id = 0
         OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Neu(main, "PERSRECHTE", id),
             Sub(f, m)
                 fill(m)
