@@ -347,7 +347,7 @@ Partial Public Class F_BenutzerN
             End If
 
             ucnAmtsVorwahl.Value = myTable.Rows(0)("TAPI_AMTSVORWAHL").ToString
-            If CBool(myTable.Rows(0)("TAPI_LINE_REGISTER_WITH_START").ToString) Then
+            If myTable.Rows(0)("TAPI_LINE_REGISTER_WITH_START").ToString <> "" AndAlso CBool(myTable.Rows(0)("TAPI_LINE_REGISTER_WITH_START").ToString) Then
                 uccLeitungRegistrierenStartApp.ValueChecked = True
             Else
                 uccLeitungRegistrierenStartApp.ValueChecked = False
