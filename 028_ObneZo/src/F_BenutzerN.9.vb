@@ -113,7 +113,7 @@ Partial Public Class F_BenutzerN
 
     Private Sub sbAppUserPsw_Click(sender As Object, e As EventArgs) Handles sbAppUserPsw.Click
         ' The tooltip shows the stored password as plain text at the cursor for 2500 ms.
-        Dim toolTipController1 As New ToolTipController With {.AutoPopDelay = 2500}
+        Static toolTipController1 As New ToolTipController With {.AutoPopDelay = 2500}
         Dim args As ToolTipControllerShowEventArgs = toolTipController1.CreateShowArgs()
         args.ToolTip = uctAppUserPsw.Value
         args.Title = uctAppUserPsw.ValueCaption
