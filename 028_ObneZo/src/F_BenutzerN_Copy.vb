@@ -38,7 +38,7 @@ Public Class F_BenutzerN_Copy
 
         C_Position.LoadFormDX(Me, New DevExpress.XtraGrid.GridControl() {gcMain})
         gvMain.BeginSelection()
-        For i As Integer = 0 To gvMain.SelectedRowsCount - 1
+        For i As Integer = gvMain.SelectedRowsCount - 1 To 0 Step -1
             gvMain.UnselectRow(gvMain.GetSelectedRows()(i))
         Next
         gvMain.EndSelection()
