@@ -16,8 +16,9 @@ Partial Public Class F_Bririvo_AppConfig
     ''' has no stored header, it shows a default configuration with ID 0 instead.
     ''' </summary>
     Private Sub RefreshData(pIdModel As String)
-        ' The wait cursor is closed only at the very end, after all controls and grids are filled.
+        ' The wait cursor is closed at the end, after all controls and grids are filled or when filling fails.
         WaitCursor.Show(Me)
+        Try
         Dim idKopf As Integer = 0
         ' pIdModel never enters the statement as text, only the number that Val and CLng make from
         ' it. "12abc" becomes "ID_MODELS=012", and an empty or non-numeric value becomes
@@ -215,7 +216,9 @@ Partial Public Class F_Bririvo_AppConfig
         ' configuration ID is still 0.
         RefreshTexte(pIdModel)
 
+        Finally
         WaitCursor.Close()
+        End Try
     End Sub
 
 End Class
