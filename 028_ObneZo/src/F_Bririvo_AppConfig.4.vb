@@ -31,7 +31,7 @@ Partial Public Class F_Bririvo_AppConfig
         ' Rows are matched on NAME, MODUL and QUELLE together, and rows with a null in any of them
         ' are skipped. Adding an existing field therefore creates no duplicate, and removing an
         ' unknown field does nothing.
-        Dim row = (From r In dtTexte Select r Where Not r.IsNull("NAME") AndAlso r("NAME").Equals(pField) AndAlso Not r.IsNull("MODUL") AndAlso r("MODUL").Equals(pModulName) AndAlso Not r.IsNull("QUELLE") AndAlso r("QUELLE").Equals(pModulQuelle)).FirstOrDefault()
+        Dim row = (From r In dtTexte Select r Where r.RowState <> DataRowState.Deleted AndAlso Not r.IsNull("NAME") AndAlso r("NAME").Equals(pField) AndAlso Not r.IsNull("MODUL") AndAlso r("MODUL").Equals(pModulName) AndAlso Not r.IsNull("QUELLE") AndAlso r("QUELLE").Equals(pModulQuelle)).FirstOrDefault()
         If pIsAdded Then
             If row Is Nothing Then
                 Dim newRow As DataRow = dtTexte.NewRow()
