@@ -101,8 +101,8 @@ Partial Public Class F_Bririvo_AppConfig
        {"FARBE_HINTERGRUND", If(Not cpeFarbeBackground.Color.IsEmpty, ColorToHEX(cpeFarbeBackground.Color), DBNull.Value)},
        {"ANZAHL_PHOTOS", ucnFotoCount}})
 
-        ' This holds the header row ID read before the header write, not pModelId. All detail and
-        ' text rows are keyed by it.
+        ' This holds the header row ID, not pModelId. For a new header, ExecuteFormatSQL has set
+        ' rId to the inserted ID. All detail and text rows are keyed by it.
         Dim ModelId As Integer = CInt(rId)
 
         'Sichten Grid Texte speichern          
@@ -153,8 +153,13 @@ Partial Public Class F_Bririvo_AppConfig
         ' the header that the source lacks. Merging one grid at a time would wipe out the rows of
         ' the others. Any {0} in a fragment becomes the header ID, and a literal brace in a
         ' fragment would make String.Format throw.
-        Dim sqlInsertValuesSinger As String = String.Format(String.Join(" UNION ALL ", slInsertValuesSinger.ToList()), ModelId)
-        C_Data.ExecuteSQL(String.Format(sqlInsert, sqlInsertValuesSinger, "0"))
+        Dim sqlInsertValuesSinger As String = ""
+        If slInsertValuesSinger.Count = 0 Then
+            C_Data.ExecuteSQL("DELETE FROM JALVEVIA_APP_KONFIG WHERE ISNULL(IST_FILTER,0) = 0 AND ID_JALVEVIA_APP_KONFIG_KOPF = @ID", C_Data.ParBindInt32("ID", ModelId))
+        Else
+            sqlInsertValuesSinger = String.Format(String.Join(" UNION ALL ", slInsertValuesSinger.ToList()), ModelId)
+            C_Data.ExecuteSQL(String.Format(sqlInsert, sqlInsertValuesSinger, "0"))
+        End If
 
         'Filterbars speichern
         slInsertValuesSinger.Clear()

@@ -205,6 +205,26 @@ Public Class AppConfigJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM JALVEVIA_APP_KONFIG WHERE ID_JALVEVIA_APP_KONFIG_KOPF = 1").Rows.Count)
     End Sub
     <Fact>
+    Public Sub F_Bririvo_AppConfig_AModelWithoutConfigurationOrFields_Saved()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, RELATION, MODEL) VALUES (N'Fahrer', N'BRIRIVO_APP_CONFIG', N'')")
+        ' The model chosen, edit mode on, a switch changed, edit mode off: the form asks to save and is answered Yes.
+        Dim failures = InMainWindow(Function(f)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "BRIRIVO_APP_CONFIG", False)
+                                        Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_Bririvo_AppConfig).Single
+                                        Dim models = CType(LogistikJobsTests.M(c, "bsiModelle"), DevExpress.XtraBars.BarSubItem)
+                                        models.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "Fahrer").Item.PerformClick()
+                                        Dim toggle = CType(LogistikJobsTests.M(c, "btsiEdit"), DevExpress.XtraBars.BarToggleSwitchItem)
+                                        toggle.PerformClick()
+                                        LogistikJobsTests.M(c, "uccToEdit").ValueChecked = True
+                                        toggle.PerformClick()
+                                        If toggle.Checked Then toggle.Checked = False
+                                        c.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.True(CBool(DorlaVex.C_Data.Table("SELECT TO_EDIT FROM JALVEVIA_APP_KONFIG_KOPF WHERE ID_MODELS = 1").Rows(0)(0)))
+    End Sub
+    <Fact>
     Public Sub F_KLR_SollStunden_TheDayGridSaved_OnlyItsYearsDaysChange()
         ' Two years' target hours, each with 8 hours on 2 January.
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO SOLLSTUNDEN_KOPF (JAHR, ID_ACL) VALUES (N'2026', 1), (N'2025', 1)")
