@@ -85,7 +85,7 @@ Partial Public Class F_Bririvo_AppConfig
                                 })
                 Else
                     Dim dtKopf As DataTable = C_Data.Table($"SELECT ID FROM JALVEVIA_APP_KONFIG_KOPF WHERE ID_MODELS=0{iMessg}")
-                    If dtKopf.Rows.Count > 1 Then itest = CInt(dtKopf.Rows(0).Item(0))
+                    If dtKopf.Rows.Count > 0 Then itest = CInt(dtKopf.Rows(0).Item(0))
                     dtKopf = Nothing
                 End If
                 Dim bolExport As Boolean = False
