@@ -170,9 +170,8 @@ Partial Public Class F_CIM
         rpgBahn.Visible = xtcCIM.SelectedTabPage.Name = xtpKopf.Name
 
         bcifreigabeFurAbgleich.Enabled = bbiBearbeiten.Enabled
-        ' This resets the visibility set from the option during Run, so after every call it
-        ' depends only on the selected tab.
-        bcifreigabeFurAbgleich.Visibility = If(xtcCIM.SelectedTabPage.Name = xtpKopf.Name, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
+        ' Visible only when the option is switched on and the header tab is selected.
+        bcifreigabeFurAbgleich.Visibility = If(LanviVo.C_Optionen.GetNumber(C_Konst.K_CIMFREIGABEABGLEICH) = C_Konst.One AndAlso xtcCIM.SelectedTabPage.Name = xtpKopf.Name, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
         bciFreigaben.Enabled = bbiBearbeiten.Enabled
         bciFreigaben.Visibility = If(xtcCIM.SelectedTabPage.Name = xtpKopf.Name, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
 

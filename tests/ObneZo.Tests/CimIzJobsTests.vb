@@ -54,6 +54,8 @@ Public Class CimIzJobsTests
                    Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "CIM", 1, False)
                    Dim c = Application.OpenForms.OfType(Of Global.ObneZo.F_CIM).Single()
                    Assert.Equal("V-77", LogistikJobsTests.M(c, "uctVersandNr").Value)
+                   ' The release for reconciliation is offered only where its option is on (here off).
+                   Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, CType(LogistikJobsTests.M(c, "bcifreigabeFurAbgleich"), DevExpress.XtraBars.BarItem).Visibility)
                    LogistikJobsTests.Click(c, "bbiBearbeiten")
                    LogistikJobsTests.M(c, "uctVersandNr").Value = "V-78"
                    LogistikJobsTests.Click(c, "bbiSpeichern")
