@@ -434,6 +434,8 @@ Partial Class F_CIM
                 Case ucCIM_Binnen.Id_BahnKat
                     ucCIM_Binnen.Bahn_Move(ID_Bahn)
                     Me.xtcEVU.SelectedTabPage = xtpBahnBinnen
+                Case Else
+                    Return
             End Select
             ' The moved leg is removed from the empty-leg list so it is not kept in two places.
             ucCIM_Empty.Bahn_DeleteByID(ID_Bahn)
