@@ -124,6 +124,8 @@ Partial Public Class F_CIM_Abgleich
         'Tabelle anlegen
         C_Data.ExecuteSQL("CREATE TABLE #ID_S (ID integer)")
 
+        Try
+
         Dim dtCIMDET As DataTable = dsSource.Tables("DETAIL")
 
         For i = 0 To HabS.Count - 1
@@ -151,11 +153,12 @@ Partial Public Class F_CIM_Abgleich
             c_hab.SetVertragArray(Me, "HAB.ID IN (SELECT ID FROM #ID_S) ", 0, "CIMABGLEICH")
         End If
 
-
+        Finally
         'Tabelle löschen 
         C_Data.ExecuteSQL("DROP TABLE #ID_S")
 
         WaitFormDialog.CloseForm()
+        End Try
 
 
         ' When opened through RunModal, the form closes after one reconciliation instead of
