@@ -159,7 +159,9 @@ Partial Public Class F_CIM_Abgleich
 
                         Dim lValue = (From r In lDtSource
                                       Where r.Field(Of Integer)("ID_CIM_KOPF") = lId_cimKopf).ToList.FirstOrDefault
-                        pDtSourceByRef.Rows(lRowIdx).Item(lColName_new) = lValue.Item(lDtSource.Columns(lFldIdx).ColumnName)
+                        If lValue IsNot Nothing Then
+                            pDtSourceByRef.Rows(lRowIdx).Item(lColName_new) = lValue.Item(lDtSource.Columns(lFldIdx).ColumnName)
+                        End If
                     Next
                 End If
 
