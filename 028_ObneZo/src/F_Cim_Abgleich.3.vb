@@ -27,6 +27,7 @@ Partial Public Class F_CIM_Abgleich
     Private Sub RefreshData()
 
         ValvaLia.WaitFormDialog.ShowForm(Me, ColString("311"), ColString("205"))
+        Try
 
         Fill_HelpDatasource()
         ' Note IDs that are released, not cancelled and have no HAB row yet. The LEFT JOIN with
@@ -250,7 +251,9 @@ Partial Public Class F_CIM_Abgleich
 
         ' Loading Formular ausblenden 
 
+        Finally
         WaitFormDialog.CloseForm()
+        End Try
 
     End Sub
 
