@@ -145,7 +145,7 @@ Public Class F_ColumnSelect
     Private Sub F_ColumnSelect_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
         If e.Effect = DragDropEffects.Copy Then
             Dim link = GetItemLink(e.Data)
-            If link IsNot Nothing Then link.Dispose()
+            If link IsNot Nothing AndAlso link.Group Is nbcField_Sel.Groups(0) Then link.Dispose()
         End If
     End Sub
 
