@@ -37,13 +37,14 @@ Partial Public Class F_DokumenteOffice
         End Select
 
         ' ── Datei komplett einlesen ────────────────────────────────────
-        Dim fsInput As New IO.FileStream(strPath, IO.FileMode.Open, IO.FileAccess.Read)
-        ' A zero-length file gives an empty array. Files larger than Integer.MaxValue bytes make
-        ' CInt throw.
-        Dim bytContent(CInt(fsInput.Length) - 1) As Byte
-        ' This throws if the file yields fewer bytes than its length reported when opened.
-        fsInput.ReadExactly(bytContent, 0, CInt(fsInput.Length))
-        fsInput.Close()
+        Dim bytContent() As Byte
+        Using fsInput As New IO.FileStream(strPath, IO.FileMode.Open, IO.FileAccess.Read)
+            ' A zero-length file gives an empty array. Files larger than Integer.MaxValue bytes make
+            ' CInt throw.
+            ReDim bytContent(CInt(fsInput.Length) - 1)
+            ' This throws if the file yields fewer bytes than its length reported when opened.
+            fsInput.ReadExactly(bytContent, 0, CInt(fsInput.Length))
+        End Using
 
         ' ── Dokument in DB ablegen ─────────────────────────────────────
         DorlaVex.C_Data.ExecuteSQL(String.Format(
@@ -116,7 +117,7 @@ Partial Public Class F_DokumenteOffice
         If (New F_InputBox).Run(strDokument, ColString("27"), strDokumentName, "FILENAME") AndAlso strDokumentName <> "" Then
             '       ── Umbenennen im DB Feld DOKUMENT ───────────────────────
             DorlaVex.C_Data.ExecuteSQL("UPDATE DOKUMENTE_OFFICE SET " &
-                          " DOKUMENT= " & If(strDokumentName = "", " DOKUMENT ", "'" & Replace(strDokumentName, "'", "''") & "' + '.' + reverse(left(reverse(DOKUMENT),CHARINDEX('.',reverse(DOKUMENT))-1))") &
+                          " DOKUMENT= " & If(strDokumentName = "", " DOKUMENT ", "'" & Replace(strDokumentName, "'", "''") & "' + CASE WHEN CHARINDEX('.',DOKUMENT) = 0 THEN '' ELSE '.' + reverse(left(reverse(DOKUMENT),CHARINDEX('.',reverse(DOKUMENT))-1)) END") &
                           " FROM DOKUMENTE_OFFICE " &
                           " WHERE ID=0" & intID)
 
