@@ -88,7 +88,7 @@ Partial Public Class F_DokumenteRichEdit
     End Sub
 
     Private Sub SaveData()
-
+        If bolReadOnly Then Exit Sub
         If IdItem = 0 Then 'new file insert
             'determination file name
             Dim x As New CalneRio.F_InputBox
@@ -116,6 +116,7 @@ Partial Public Class F_DokumenteRichEdit
                                                         " VALUES ({0},{0},{1},{2},'DOC') ", C_SharedData.ID_User, C_SharedData.ID_ACL, "'" & Replace(DocumentCaption, "'", "''") & "'")).Rows(0)("ID")
             Else
                 ' Cancelling the name prompt leaves the document unsaved and no record created.
+                x.Dispose()
                 Exit Sub
             End If
         End If

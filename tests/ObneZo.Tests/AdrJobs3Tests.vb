@@ -200,6 +200,27 @@ Public Class AdrJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub OfficeDocument_OpenedReadOnly_IsNotWrittenOnSave()
+        ' A text opened read-only, changed and saved: it is not written.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO DOKUMENTE_OFFICE (ID_ACL, DOKUMENT, DOKUMENT_TYP, DOKUMENT_FILE) VALUES (1, N'Holzliste.txt', N'DOC', @F)", DorlaVex.C_Data.ParBindVarBinary("F", System.Text.Encoding.Default.GetBytes("Holzliste Revier Nord")))
+        Dim failures = InMainWindow(Function(m)
+                                        Using w As New Global.ObneZo.F_DokumenteRichEdit
+                                            WithSteps(Sub() w.Run(1, True),
+                                                      StepOn(Of Global.ObneZo.F_DokumenteRichEdit)(Sub(x)
+                                                                                                       Field(Of Control)(x, "recData").Text = "Eiche"
+                                                                                                       Click(x, "FileSaveItem1")
+                                                                                                       Click(x, "bbiClose")
+                                                                                                   End Sub))
+                                        End Using
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim d = DorlaVex.C_Data.Table("SELECT DOKUMENT_FILE, ID_USERS_ANDERUNG FROM DOKUMENTE_OFFICE").Rows(0)
+        Assert.Equal("Holzliste Revier Nord", System.Text.Encoding.Default.GetString(DirectCast(d("DOKUMENT_FILE"), Byte())))
+        Assert.True(IsDBNull(d("ID_USERS_ANDERUNG")))
+    End Sub
+
+    <Fact>
     Public Sub Calendar_AppointmentSaved_ShownAgainAfterReopening()
         Dim listed As String = "", saved As String = "", navigated As Date
         Dim failures = InMainWindow(Function(m)
