@@ -7,6 +7,7 @@ Partial Class F_DokumenteSpreadSheet
         ' 
         ' SpreadsheetCommandBarSubItem26
         ' 
+        Me.SpreadsheetCommandBarSubItem26.CommandName = "OutlineGroupCommandGroup"
         Me.SpreadsheetCommandBarSubItem26.Id = 225
         Me.SpreadsheetCommandBarSubItem26.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.SpreadsheetCommandBarButtonItem129), New DevExpress.XtraBars.LinkPersistInfo(Me.SpreadsheetCommandBarButtonItem130)})
         Me.SpreadsheetCommandBarSubItem26.Name = "SpreadsheetCommandBarSubItem26"
