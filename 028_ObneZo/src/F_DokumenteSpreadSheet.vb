@@ -110,6 +110,7 @@ Partial Public Class F_DokumenteSpreadSheet
     End Sub
 
     Private Sub SaveData()
+        If bolReadOnly Then Exit Sub
         If IdItem = 0 Then
             Dim fDlg = New F_InputBox
             Dim dCol = C_Loc.LoadColString(0, "3530,3531", "")
@@ -130,6 +131,7 @@ Partial Public Class F_DokumenteSpreadSheet
                 'Neues Dokument (noch kein IdItem vorhanden)
                 IdItem = CInt(C_DATA.Table(String.Format("INSERT INTO DOKUMENTE_OFFICE( ID_USERS, ID_USERS_ANDERUNG, ID_ACL,DOKUMENT, DOKUMENT_TYP)  OUTPUT INSERTED.ID  VALUES ({0},{0},{1},{2},'EXCEL') ", C_SharedData.ID_User, C_SharedData.ID_ACL, "'" & Replace(DocumentCaption, "'", "''") & "'")).Rows(0).Item("ID"))
             Else
+                fDlg.Dispose()
                 Exit Sub
             End If
         End If
