@@ -148,7 +148,6 @@ Partial Public Class F_Einstellungen
                     (From w In tab Where w.Field(Of String)("DOKUMENT") = Dokument).FirstOrDefault
 
                 If dr Is Nothing Then
-                    countIns = countIns + 1
                     SQL = String.Format("INSERT INTO WEB_REPORT_TEMPLATE (ID_USERS,ID_USERS_ANDERUNG,ID_ACL,TYP,DOKUMENT,DOKUMENT_FILE,IST_XML)  " &
                                         " VALUES ({0},{0},{1},{2},{3},@DOKUMENT_FILE,1) ",
                                         SharedData.ID_User, SharedData.ID_ACL,
@@ -157,6 +156,7 @@ Partial Public Class F_Einstellungen
                     Dim bytes() As Byte = C_File.GetBytesFromFile(fi.FullName)
                     ' An unreadable file means no row is inserted.
                     If bytes IsNot Nothing Then
+                        countIns = countIns + 1
                         DA.ExecuteSQL(SQL, DA.ParBindVarBinary("@DOKUMENT_FILE", bytes))
                     End If
                 Else
@@ -164,7 +164,6 @@ Partial Public Class F_Einstellungen
                     ' The file content is sent only when the file on disk is newer than the stored
                     ' change date. Otherwise just the mark is cleared.
                     If fi.LastWriteTime > fileDate Then
-                        CountUpd = CountUpd + 1
                         SQL = "UPDATE WEB_REPORT_TEMPLATE SET UNZULASSIG =0, DATUM_ANDERUNG =getdate() ," &
                               "ID_USERS_ANDERUNG=0" & SharedData.ID_User & " ,DOKUMENT_FILE = @DOKUMENT_FILE " &
                               "  WHERE ID=0" & dr("ID").ToString
@@ -172,6 +171,7 @@ Partial Public Class F_Einstellungen
                         ' A row whose file cannot be read keeps its mark, because the mark is
                         ' cleared only by this statement.
                         If bytes IsNot Nothing Then
+                            CountUpd = CountUpd + 1
                             DA.ExecuteSQL(SQL, DA.ParBindVarBinary("@DOKUMENT_FILE", bytes))
                         End If
                     Else
