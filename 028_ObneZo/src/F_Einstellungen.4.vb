@@ -171,7 +171,7 @@ Partial Public Class F_Einstellungen
         ' them.
         bbiBearbeiten.Enabled = Not bolReadOnly And pValue And (CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name = xtpSyncPathAdr.Name And gvSyncPathAdr.FocusedRowHandle >= 0 _
                                                                 Or CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name = xtpSyncPathWPV.Name And gvSyncPathWPV.FocusedRowHandle >= 0 _
-                                                                Or CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name <> xtpSyncPathAdr.Name Or CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name <> xtpSyncPathWPV.Name)
+                                                                Or CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name <> xtpSyncPathAdr.Name And CType(xtcSetting.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name <> xtpSyncPathWPV.Name)
         ' Save and Cancel are available only while editing, and Close only while viewing. The sync
         ' export/import controls below copy bbiSpeichern.Enabled, so this line must run first.
         bbiSpeichern.Enabled = Not pValue
@@ -192,7 +192,8 @@ Partial Public Class F_Einstellungen
         gvCustomSP.OptionsSelection.EnableAppearanceFocusedCell = Not pValue
 
         ' letzter Speicherdatum
-        ucPathSyncExport.Enabled = ucPathSyncImport.Enabled = bbiSpeichern.Enabled  '25.10.2022
+        ucPathSyncExport.Enabled = bbiSpeichern.Enabled  '25.10.2022
+        ucPathSyncImport.Enabled = bbiSpeichern.Enabled
 
         ' In view mode every tab is enabled. In edit mode, if the selected tab is one of the
         ' listed ones, it is the only tab left enabled. Otherwise the listed tabs are disabled and

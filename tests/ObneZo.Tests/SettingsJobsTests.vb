@@ -468,6 +468,21 @@ Public Class SettingsJobsTests
     End Sub
 
     <Fact>
+    Public Sub GlobalSettings_SyncPathTabWithoutAPath_OffersNoEdit()
+        Dim editable As Boolean = True
+        Dim failure = OnForm(Of Global.ObneZo.F_Einstellungen)(
+            Sub(host) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(host, "GLOB_EINSTEL", False),
+            Sub(f)
+                ' The address sync paths' tab, chosen by a click: a fresh database holds no path, so none is focused.
+                Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcSetting").SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpSyncPathAdr")
+                f.xtcAdr_Click(f, EventArgs.Empty)
+                editable = Field(Of DevExpress.XtraBars.BarItem)(f, "bbiBearbeiten").Enabled
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.False(editable)
+    End Sub
+
+    <Fact>
     Public Sub DatabaseBackup_WritesTheBackupFile_AndStatisticsRun_FromTheirNodes()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT, TEXT_GB) VALUES (N'SI-G1-01', N'Datenbank sichern?', N'Back up?'), (N'SI-G1-02', N'Statistik aktualisieren?', N'Update statistics?')")
         Dim host As Form = Nothing
