@@ -569,7 +569,7 @@ Partial Public Class F_FBW_Betriebswerk
         WaitFormDialog.SetWaitFormDescription(ColString("205"))
 
         Try
-            Dim processor As New DevExpress.Pdf.PdfDocumentProcessor()
+            Using processor As New DevExpress.Pdf.PdfDocumentProcessor()
             processor.CreateEmptyDocument(dirPathTemp)
 
             For i As Integer = 0 To lstReportFile.Count - 1
@@ -583,6 +583,7 @@ Partial Public Class F_FBW_Betriebswerk
 
             processor.SaveDocument(dirPathTemp)
             processor.CloseDocument()
+            End Using
 
             WaitFormDialog.CloseForm()
 
