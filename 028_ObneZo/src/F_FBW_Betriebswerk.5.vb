@@ -96,6 +96,8 @@ Partial Public Class F_FBW_Betriebswerk
         ' The name has one-second resolution, so two saves within the same second get the same
         ' name.
         C_Data.ExecuteSQL($"INSERT INTO FBW_KOPF_KARTE (ID_FBW_KOPF,ID_T_QUASATOR,ID_USERS,KARTE,NAME)  VALUES ({IdFBW_Kopf},@ID_T_QUASATOR,{C_SharedData.ID_User},@KARTE,'{$"Karte_{Now.ToString($"yyyyMMdd_HHmmss")}"}')", {C_Data.ParBindVarBinary("KARTE", ms.ToArray()), New SqlParameter("@ID_T_QUASATOR", uchQuasator.ValueID)})
+        ms.Dispose()
+        Bild.Dispose()
 
         Dim XtraMessageBoxArgs1 As XtraMessageBoxArgs =
         New XtraMessageBoxArgs()
@@ -238,7 +240,7 @@ Partial Public Class F_FBW_Betriebswerk
                 Case 7
                     Return gcPlanungSum
                 Case 8
-                    Return gcVollzugSum
+                    Return gcVollzug
                 Case 9
                     Return gcVollzugSum
             End Select
