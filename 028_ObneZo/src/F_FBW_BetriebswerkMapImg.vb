@@ -107,6 +107,7 @@ Public Class F_FBW_BetriebswerkMapImg
             myTable.Rows(i).Item("IS_CHANGED") = False
         Next
         gcMapImg.DataSource = myTable
+        gcMapImg.ForceInitialize()
 
         With gvMapImg
             For i As Integer = 0 To gvMapImg.Columns.Count - 1
