@@ -100,7 +100,7 @@ Partial Public Class F_Foerder
                         ' dtFTN is grouped by service area, so at most one row matches, and the
                         ' last match wins. Ids are compared as text.
                         For i As Integer = 0 To dtFTN.Rows.Count - 1
-                            If dtFTN.Rows(i).Item("ID_T_FOERDER_LEISTUNGSBEREICH").ToString = sender.editvalue.ToString Then
+                            If dtFTN.Rows(i).Item("ID_T_FOERDER_LEISTUNGSBEREICH").ToString = If(sender.editvalue Is Nothing, "", sender.editvalue.ToString) Then
                                 strMenge1 = dtFTN.Rows(i).Item("MENGE1").ToString
                                 strMenge2 = dtFTN.Rows(i).Item("MENGE2").ToString
                             End If
@@ -246,7 +246,7 @@ Partial Public Class F_Foerder
                 C_Data.ExecuteSQL("if object_id('tempdb..#FT') is not null drop table #FT")
                 ' The "0" prefix works as above. An empty ID gives ID = 0, and #FT is still
                 ' created with these columns.
-                C_Data.ExecuteSQL("SELECT ID,ID_T_FORDER_MASSNAHME,ID_USERS_ANDERUNG,DATUM_ANDERUNG,MENGE,MENGE_DAVON_NICHT_FORDERFAHIG,LEISTUNGSDATUM,BEMERKUNG,FORDERFAEHIG INTO #FT FROM FORDER_TATIGKEITSNACHWEIS WHERE ID = 0" & gvTatigkeit.GetFocusedRowCellValue("ID").ToString)
+                C_Data.ExecuteSQL("SELECT ID,ID_T_FORDER_MASSNAHME,ID_USERS_ANDERUNG,DATUM_ANDERUNG,MENGE,MENGE_DAVON_NICHT_FORDERFAHIG,LEISTUNGSDATUM,BEMERKUNG,FORDERFAEHIG INTO #FT FROM FORDER_TATIGKEITSNACHWEIS WHERE ID = 0" & Convert.ToString(gvTatigkeit.GetFocusedRowCellValue("ID")))
                 ' Editing starts on the measure because choosing it fills in service, service area
                 ' and eligibility.
                 gvTatigkeit.FocusedColumn = gvTatigkeit.Columns("ID_T_FORDER_MASSNAHME")
