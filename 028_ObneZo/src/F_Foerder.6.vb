@@ -292,6 +292,11 @@ Partial Public Class F_Foerder
                             Next intRow
                             tabFOERDER_LEISTUNGSKALKULATION = Nothing
                         End If
+                        bolSpeichernErr = False
+                        EnableButtons(True)
+                        bbiClose.Enabled = True
+                        RefreshKopf()
+                        RefreshGrid_LeistKalkul()
                     Case xtpTatigkeitsnachweis.Name
                         Dim intIdTat As Integer = 0
                         If gvTatigkeit.FocusedRowHandle >= 0 Then
