@@ -147,10 +147,10 @@ Partial Public Class F_Foerder
         Select Case gvLeistKalkul.FocusedColumn.FieldName
             Case "ID_T_FORDER_LEISTUNGSBEREICH"
                 Dim strIds As String = ""
-                For i As Integer = 0 To gvLeistKalkul.RowCount - 1
+                For i As Integer = 0 To gvLeistKalkul.DataRowCount - 1
                     ' The focused row's own value is left out of the list, so that row can keep or
                     ' re-pick its current area. The result is a list such as "3,7".
-                    If Not IsNothing(gvLeistKalkul.GetRowCellValue(i, "ID_T_FORDER_LEISTUNGSBEREICH")) AndAlso Not IsDBNull(gvLeistKalkul.GetRowCellValue(i, "ID_T_FORDER_LEISTUNGSBEREICH")) AndAlso gvLeistKalkul.GetRowHandle(i) <> gvLeistKalkul.FocusedRowHandle Then
+                    If Not IsNothing(gvLeistKalkul.GetRowCellValue(i, "ID_T_FORDER_LEISTUNGSBEREICH")) AndAlso Not IsDBNull(gvLeistKalkul.GetRowCellValue(i, "ID_T_FORDER_LEISTUNGSBEREICH")) AndAlso i <> gvLeistKalkul.FocusedRowHandle Then
                         strIds = strIds & IIf(strIds = "", "", ",") & gvLeistKalkul.GetRowCellValue(i, "ID_T_FORDER_LEISTUNGSBEREICH").ToString
                     End If
                 Next
@@ -159,7 +159,7 @@ Partial Public Class F_Foerder
                 CType(gvLeistKalkul.Columns("ID_T_FORDER_LEISTUNGSBEREICH").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit).DataSource = DorlaVex.C_Data.Table("SELECT ID,NUMMER+' - '+LANG LANG FROM T_FOERDER_LEISTUNGSBEREICH WHERE UNZULASSIG = 0" & IIf(strIds = "", "", " AND ID NOT IN (" & strIds & ")") & " ORDER BY LDNR")
             Case "MENGE", "ID", "MENGE_DAVON_NICHT_FORDERFAHIG", "BEMERKUNG"
                 ' Quantity, ID and remark stay locked until the row has a service area.
-                e.Cancel = IsNothing(gvLeistKalkul.GetFocusedRowCellValue("ID_T_FORDER_LEISTUNGSBEREICH"))
+                e.Cancel = IsNothing(gvLeistKalkul.GetFocusedRowCellValue("ID_T_FORDER_LEISTUNGSBEREICH")) OrElse IsDBNull(gvLeistKalkul.GetFocusedRowCellValue("ID_T_FORDER_LEISTUNGSBEREICH"))
             Case Else
                 e.Cancel = True
         End Select
