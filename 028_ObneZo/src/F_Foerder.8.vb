@@ -153,9 +153,9 @@ Partial Public Class F_Foerder
 								  }
 								 )
 
-				' The highest document id for this case is taken as the id of the row just
+				' The highest document id for this case and user is taken as the id of the row just
 				' inserted.
-				Dim iDokId As Integer = C_Data.Table("SELECT MAX(ID) FROM FORDER_DOKUMENTE WHERE ID_FORDER_KOPF = " & IdFoerderKopf).Rows(0)(0).ToString
+				Dim iDokId As Integer = C_Data.Table("SELECT MAX(ID) FROM FORDER_DOKUMENTE WHERE ID_FORDER_KOPF = " & IdFoerderKopf & " AND ID_USERS = " & ID_User).Rows(0)(0).ToString
 				runCustProc("DOKUMENTE", "SPEICHERN", iDokId)
 				RefreshDokumente(iDokId)
 				C_MssgBox.Meldung("IN-AD-03", ucMssgBoxTyp.ucMssgBoxTyp_Information)
