@@ -143,7 +143,7 @@ Partial Class F_Foerder
         rcVertrag.Items.AddRange(New DevExpress.XtraBars.BarItem() {rcVertrag.ExpandCollapseItem, bbiDruck, bbiInfo, bbiClose, bciFreigaben, bbiReportPreview, bbiUnterschrift, bciUnterschrift, bbiBearbeiten, bbiSpeichern, bbiAbbrechen, bbiNeu, bbiLoschen, bbiAddData, bbiEditData, bbiDelData, bsiRepTemplate, bbiOpenPDF, bbiVersandMailDruck, bbiVersandMailDruckBckg, bbiAlert})
         rcVertrag.LargeImages = svgImageLarge
         rcVertrag.Location = New Drawing.Point(0, 0)
-        rcVertrag.MaxItemId = 51
+        rcVertrag.MaxItemId = 52
         rcVertrag.Name = "rcVertrag"
         rcVertrag.PageHeaderItemLinks.Add(bbiInfo)
         rcVertrag.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {rpMainMenu, rpExport})
@@ -569,7 +569,7 @@ Partial Class F_Foerder
         ' bbiVersandMailDruckBckg
         ' 
         bbiVersandMailDruckBckg.Caption = "Mail/Druck Background$"
-        bbiVersandMailDruckBckg.Id = 49
+        bbiVersandMailDruckBckg.Id = 51
         bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
