@@ -394,6 +394,9 @@ Partial Public Class F_HAB
                         If Not C_Layout.RequiredCheckDX("", gcHabFrei) Then
                             Exit Sub
                         End If
+                        If Not C_Layout.RequiredCheckDX("", gcHabWerkseingang) Then
+                            Exit Sub
+                        End If
                         xtcHabdaten.SelectedTabPage = xtpHab
 
                     Case xtpHabFrei.Name
