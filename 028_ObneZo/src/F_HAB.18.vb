@@ -129,7 +129,7 @@ Partial Public Class F_HAB
                       " AND VERTRAG_KOPF.DATUM_FREIGABE IS NOT NULL" &
                       " AND T_KAT_ADRESS.TYP = 'WALDB'" &
                       C_Selection.ACL("VERTRAG_KOPF", "0" & Me.ucHabKopf.AclID) &
-                      " AND VERTRAG_KOPF.ID_ADR_KU = " & uchWaldbesitzerLos.ValueID
+                      " AND VERTRAG_KOPF.ID_ADR_KU = 0" & uchWaldbesitzerLos.ValueID
             Dim dtVertrag As DataTable
             dtVertrag = C_Data.Table(strSQL)
             If dtVertrag.Rows.Count = 1 Then
