@@ -41,6 +41,7 @@ Partial Public Class F_HAB
                    "WHERE HAB_LOS_KOPF.ID_HAB_KOPF = " & IdHabKopf & " " &
                    "GROUP BY HAB_LOS_KOPF.LOSNR"
         ExecuteSQL(sSQL)
+        Try
 
         ' Without lot forming, only lots already in this header can be picked.
         If bbiLosNeubildung.Visibility <> BarItemVisibility.Always Then
@@ -124,7 +125,9 @@ Partial Public Class F_HAB
             SendKeys.Send("{TAB}")
         End If
 
+        Finally
         ExecuteSQL("DROP TABLE #LOS")
+        End Try
 
     End Sub
 
