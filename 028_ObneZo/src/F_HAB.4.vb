@@ -180,6 +180,7 @@ Partial Public Class F_HAB
         If pRunModal Then
             ' ShowDialog blocks until the form closes; Show returns at once.
             Me.ShowDialog()
+            pIdHabKopfByRef = IdHabKopf
         Else
             Me.Show()
         End If
