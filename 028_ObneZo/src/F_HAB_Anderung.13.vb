@@ -52,9 +52,10 @@ Partial Public Class F_HAB_Anderung
 
                         Case Else
                             lockAllowEdit = False
-                            ' When lock entries exist, any other column returns False here. With
+                            ' Any other column is not lockable and returns True here. With
                             ' an empty list, every column of a row without an invoice number is
                             ' editable.
+                            HRD_AllowEditCell = True
                             Exit Function
                     End Select
 
