@@ -31,12 +31,12 @@ Partial Public Class F_HAB_Anderung
                         ' Contract and customer are cleared only on rows that still carry a KV
                         ' link, an incoterm or a visibility other than 1.
                         If .Rows(I)("ID_VERTRAG_KOPF_KV").ToString <> "" OrElse .Rows(I)("INCOTERM") <> 0 OrElse .Rows(I)("IS_VISIBLE") <> 1 Then
-                            gvDef_Stamm.SetRowCellValue(I, "VERTRAG_KOPF_ID", DBNull.Value)
-                            gvDef_Stamm.SetRowCellValue(I, "VERTRAG_KOPF_NUMMER", DBNull.Value)
+                            .Rows(I)("VERTRAG_KOPF_ID") = DBNull.Value
+                            .Rows(I)("VERTRAG_KOPF_NUMMER") = DBNull.Value
 
-                            gvDef_Stamm.SetRowCellValue(I, "ADR_ID", DBNull.Value)
-                            gvDef_Stamm.SetRowCellValue(I, "ADR_NUMMER", DBNull.Value)
-                            gvDef_Stamm.SetRowCellValue(I, "KURZBEZEICHNUNG", DBNull.Value)
+                            .Rows(I)("ADR_ID") = DBNull.Value
+                            .Rows(I)("ADR_NUMMER") = DBNull.Value
+                            .Rows(I)("KURZBEZEICHNUNG") = DBNull.Value
                         End If
 
                         .Rows(I)("ID_VERTRAG_KOPF_KV") = DBNull.Value
@@ -73,7 +73,7 @@ Partial Public Class F_HAB_Anderung
                         Dim arrRows() As DataRow = Nothing
                         ' Rows with IS_VISIBLE = 2 get no lookup and fall into the no-match
                         ' branch.
-                        If gvDef_Stamm.GetRowCellValue(I, "IS_VISIBLE") = 2 Then
+                        If gvDef_Stamm.GetRowCellValue(I, "IS_VISIBLE") = 2 OrElse gvDef_Stamm.GetRowCellValue(I, "T_KAT_ADRESS_ID").ToString = "" Then
                             arrRows = Nothing
                         Else
                             arrRows = tbVertrag.Select("ID_T_KAT_ADRESS = " & gvDef_Stamm.GetRowCellValue(I, "T_KAT_ADRESS_ID"))
