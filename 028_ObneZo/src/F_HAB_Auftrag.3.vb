@@ -52,10 +52,10 @@ Partial Public Class F_HAB_Auftrag
 
             Next
         End With
-        gvHabdaten.ClearGrouping()
+        gvKopf.ClearGrouping()
 
-        gcHabdaten.ForceInitialize()
-        gvHabdaten.OptionsSelection.EnableAppearanceFocusedCell = False
+        gcKopf.ForceInitialize()
+        gvKopf.OptionsSelection.EnableAppearanceFocusedCell = False
     End Sub
 
     Private Sub RefreshHabLosKopf(pSelID As Integer)
