@@ -12,7 +12,7 @@ Partial Public Class F_HAB_AuftragPrufung
     ''' ShowDialog blocks until the form closes.
     ''' </summary>
     Public Function Run(pIdHAbKopf As Integer, pReadOnly As Boolean) As Boolean
-        pIdHabKopf = pIdHAbKopf
+        Me.pIdHabKopf = pIdHAbKopf
         bolReadOnly = pReadOnly
         MidetorLocCore.C_Loc.LoadFormStrings(Me, True)
         Call New CalneRio.C_FormAction(Me).InitCustomActionMenu()

@@ -64,4 +64,20 @@ Public Class ObneZoHabTests
         Assert.False(Global.ObneZo.c_hab.OnLosNeubildung_ItemClick(1, 3))
         Assert.Contains("FE-GL-50", File.ReadAllText(Path.Combine(_dir, "messages.log")))
     End Sub
+
+    <Fact>
+    Public Sub AuftragPrufung_Run_ShowsTheEntriesOfTheGivenHeader()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES ('Hieb 1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES ('Hieb 2', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART) VALUES (2, 'H-1', 3)")
+        ' The order check opened for the second header, as the order form opens it, and closed at once.
+        Dim shown As DataTable
+        Using f As New Global.ObneZo.F_HAB_AuftragPrufung()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(AddressOf f.Close))
+            f.Run(2, True)
+            Dim gc = GetType(Global.ObneZo.F_HAB_AuftragPrufung).GetProperty("gcHabdaten", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
+            shown = DirectCast(gc.DataSource, DataTable)
+        End Using
+        Assert.Equal("Hieb 2", String.Join("|", shown.Rows.Cast(Of DataRow)().Select(Function(r) r("NAME").ToString)))
+    End Sub
 End Class
