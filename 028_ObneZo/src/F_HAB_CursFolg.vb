@@ -100,10 +100,12 @@ Public Class F_HAB_CursFolg
         Dim midetorMODELS_SEL As String
         Dim ErFArtIDs As String
         ' The lookup query and the name matching in CellValueChanged both read #MODELS, so it has
-        ' to exist for as long as the dialog is open. It is dropped only after ShowDialog returns.
-        ' ID is the primary key, so the same model returned for two capture types fails on the
-        ' second insert.
-        ExecuteSQL("CREATE TABLE #MODELS (ID int PRIMARY KEY,ID_T_ERFASSUNGSART int)")
+        ' to exist for as long as the dialog is open. It is dropped after ShowDialog returns, or
+        ' when filling it fails.
+        ' ID and capture type together form the primary key, so one model may serve several
+        ' capture types.
+        ExecuteSQL("CREATE TABLE #MODELS (ID int,ID_T_ERFASSUNGSART int,PRIMARY KEY (ID,ID_T_ERFASSUNGSART))")
+        Try
 
         midetorMODELS_SEL = ""
         Select Case pTyp
@@ -134,7 +136,9 @@ Public Class F_HAB_CursFolg
         ' Maske starten
         ShowDialog()
 
+        Finally
         ExecuteSQL("DROP TABLE #MODELS")
+        End Try
 
         If bolRun Then
             pDtByRef = _HAB
