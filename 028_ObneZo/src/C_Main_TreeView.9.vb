@@ -281,6 +281,7 @@ Partial Public Class C_Main_TreeView
                     ' to recognise when it is finished - you can leave this out if it doesn't matter when it finishes if you like
                     p.EnableRaisingEvents = True
                     p.Start()
+                    p.BeginOutputReadLine()
                     If bolRefreshData Then
                         If bolWaitForExit Then
                             AddHandler p.Exited, Sub()
