@@ -1094,7 +1094,7 @@ Public Class C_OBRINO
         If listPoints.Count = 1 Then
             strGeoTyp = "POI"
             strGeoSQL = geoData.GetSQL_Geometry_Point(listPoints(0))
-        ElseIf (listPoints.Count = 2) Then
+        ElseIf (listPoints.Count = 2) OrElse drData("TYP").ToString <> "Polygon" Then
             strGeoTyp = "LINESTRING"
             strGeoSQL = geoData.GetSQL_Geometry_Line(listPoints)
         Else
