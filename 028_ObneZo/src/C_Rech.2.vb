@@ -196,6 +196,8 @@ Partial Public Class C_Rech
                                                               "DROP TABLE #ZALST7")
 
                                             WaitCursor.Close()
+                                        Else
+                                            DropStornoTempTables()
                                         End If
                                     End If
                                     Storno = True
@@ -204,6 +206,7 @@ Partial Public Class C_Rech
                                     Storno = False
                                     C_Data.ExecuteSQL("UPDATE RECH_KOPF SET BEMERKUNG_STORNO = NULL, DATUM_STORNO = NULL, ID_USERS_STORNO =  NULL WHERE ID = 0" & pIdRechKopfByRef)
                                     C_MssgBox.Meldung("FE-GL-32{" & ex.Message & "}", ucMssgBoxTyp.Critical)
+                                    DropStornoTempTables()
                                 End Try
                             End If
                         Else
@@ -215,6 +218,7 @@ Partial Public Class C_Rech
                             If Not bolFromStorno Then
                                 If CustPrufungBeforePrint(pIdRechKopfByRef, "S") < 0 Then
                                     C_Data.ExecuteSQL("UPDATE RECH_KOPF SET BEMERKUNG_STORNO = NULL, DATUM_STORNO = NULL, ID_USERS_STORNO =  NULL WHERE ID = 0" & pIdRechKopfByRef)
+                                    C_Lock.LockOff("ID_RECH_KOPF", pIdRechKopfByRef)
                                     Fill_HabZertifikate(pIdRechKopfByRef)
                                     Exit Function
                                 End If
@@ -222,6 +226,7 @@ Partial Public Class C_Rech
                             If ReportAktualize(pIdRechKopfByRef, ReportTyp.Storno) = "" Then
                                 C_Data.ExecuteSQL("UPDATE RECH_KOPF SET BEMERKUNG_STORNO = NULL, DATUM_STORNO = NULL, ID_USERS_STORNO =  NULL WHERE ID = 0" & pIdRechKopfByRef)
                                 C_MssgBox.Meldung("FE-GL-32{Stornodokument existiert nicht.}")
+                                C_Lock.LockOff("ID_RECH_KOPF", pIdRechKopfByRef)
                                 Exit Function
                             Else
                                 Try
@@ -269,5 +274,11 @@ Partial Public Class C_Rech
         C_Lock.LockOff("ID_RECH_KOPF", pIdRechKopfByRef)
         If pIstNew Then pIdRechKopfByRef = NewIdRechKopf
     End Function
+
+    Private Shared Sub DropStornoTempTables()
+        For i As Integer = 1 To 7
+            C_Data.ExecuteSQL("IF OBJECT_ID('tempdb..#ZALST" & i & "') IS NOT NULL DROP TABLE #ZALST" & i)
+        Next
+    End Sub
 
 End Class
