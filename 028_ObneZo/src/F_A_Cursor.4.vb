@@ -34,10 +34,10 @@ Partial Public Class F_A_Cursor
 
     'Übernehmen
     Private Sub bbiSpeichern_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bbiSpeichern.ItemClick
-        bolOK = True    'Button [OK] = True
         ' AndAlso keeps an empty Name from reaching the numeric comparison, where converting "" to
         ' a number would throw.
         If bsiModel_Spalten.Name <> "" AndAlso bsiModel_Spalten.Name > 0 Then
+            bolOK = True    'Button [OK] = True
             Me.Close()
         Else
             C_MssgBox.Meldung("in-gl-22", ucMssgBoxTyp.Information, "", "")
