@@ -82,9 +82,13 @@ Partial Public Class F_Rech_Waren_Auftrag
         Next
     End Sub
 
+    Private mFontFett As Font
+
     Private Sub tlAK_NodeCellStyle(sender As Object, e As GetCustomNodeCellStyleEventArgs) Handles tlAK.NodeCellStyle
         ' Kind and article nodes carry the subtotals and are shown in bold.
-        If e.Node.HasChildren Then e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+        If Not e.Node.HasChildren Then Return
+        If mFontFett Is Nothing OrElse e.Appearance.Font.Name <> mFontFett.Name OrElse e.Appearance.Font.Size <> mFontFett.Size Then mFontFett = New Font(e.Appearance.Font, FontStyle.Bold)
+        e.Appearance.Font = mFontFett
     End Sub
 
     Private Sub uchAuftrag_Kopf_ValueDataSource() Handles uchAuftrag_Kopf.ValueDataSource
