@@ -100,10 +100,13 @@ Partial Public Class F_Message
         EnableButtons()
     End Sub
 
+    Private mFontFett As Font
+
     Private Sub gvInbox_RowStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles gvInbox.RowStyle
         ' Messages the user has not read yet (no DATUM_READ) are shown in bold.
         If e.RowHandle >= 0 AndAlso IsDBNull(gvInbox.GetRowCellValue(e.RowHandle, "DATUM_READ")) Then
-            e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+            If mFontFett Is Nothing OrElse e.Appearance.Font.Name <> mFontFett.Name OrElse e.Appearance.Font.Size <> mFontFett.Size Then mFontFett = New Font(e.Appearance.Font, FontStyle.Bold)
+            e.Appearance.Font = mFontFett
         End If
     End Sub
 
