@@ -160,7 +160,9 @@ Public Class ucAuftragArtikel
         ' With a known ID, the layout text comes from MODELS. With ID 0, it stays the stored
         ' CONFIG_WAREN text, or "" when the order line has none.
         If ID_Model <> 0 Then
-            pModel = C_Data.Table("SELECT MODEL FROM MODELS WHERE ID = " & ID_Model).Rows(0).Item(0).ToString
+            dt_data = C_Data.Table("SELECT MODEL FROM MODELS WHERE ID = " & ID_Model)
+            If dt_data.Rows.Count > 0 Then pModel = dt_data.Rows(0).Item(0).ToString
+            dt_data = Nothing
         End If
 
         Me.objArtikelEdit.ModelSet(pModel)
