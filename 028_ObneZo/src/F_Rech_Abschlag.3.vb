@@ -50,7 +50,7 @@ Partial Public Class F_Rech_Abschlag
                 ' Empty value, type or text cells are marked only once bolSave is set, so rows are
                 ' not flagged while still being filled in. ToString turns DBNull into "", so it
                 ' counts as missing.
-                If bolSave And gvMain.GetDataRow(e.RowHandle)(e.Column.FieldName).ToString = "" Then
+                If bolSave AndAlso gvMain.GetDataRow(e.RowHandle)(e.Column.FieldName).ToString = "" Then
                     ErrorCell(e, DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical, MeldungText("FE-GL-10"))
                     Exit Sub
                 End If
