@@ -60,7 +60,7 @@ Partial Public Class ucAbschlag_edit
 
             Case colSTATISTIK.Name
                 ' Required-value markers are drawn only while bolSave is set.
-                If bolSave And gvMain.GetDataRow(e.RowHandle)("ID_T_ABSCHLAG_TYP").ToString = "" Then
+                If bolSave AndAlso gvMain.GetDataRow(e.RowHandle)("ID_T_ABSCHLAG_TYP").ToString = "" Then
                     C_GridDX.ErrorCell(e, DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical, C_Loc.MeldungText("FE-GL-10"))
                 End If
 
