@@ -168,6 +168,7 @@ Partial Public Class F_Rech_Abschlag
             ' IDs not taken by any row are deleted; for example, 3 stored IDs and 2 rows delete
             ' the third.
             For idx As Integer = 0 To tblData.Rows.Count - 1
+                C_Data.ExecuteSQL("DELETE FROM RECH_HOLZ WHERE ID_RECH_HOLZ_ABSCHLAG = @ID", {C_Data.ParBindInt32("ID", tblData.Rows(idx)(0))})
                 C_Data.Table("DELETE FROM RECH_HOLZ_ABSCHLAG WHERE ID = " & tblData.Rows(idx)(0))
             Next
         End If
