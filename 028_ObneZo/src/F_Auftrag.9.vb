@@ -322,9 +322,9 @@ Partial Public Class F_Auftrag
                 If IO.Directory.Exists(tempDirectory) Then IO.Directory.Delete(tempDirectory, True)
                 If IO.File.Exists(tempZipFilePath) Then IO.File.Delete(tempZipFilePath)
 
-                Dim fsZip As New FileStream(tempZipFilePath, FileMode.Create, FileAccess.Write)
-                fsZip.Write(DocBytes, 0, DocBytes.Length)
-                fsZip.Close()
+                Using fsZip As New FileStream(tempZipFilePath, FileMode.Create, FileAccess.Write)
+                    fsZip.Write(DocBytes, 0, DocBytes.Length)
+                End Using
 
                 System.IO.Compression.ZipFile.ExtractToDirectory(tempZipFilePath, tempDirectory)
 
@@ -383,9 +383,9 @@ Partial Public Class F_Auftrag
             If IO.File.Exists(tempFilePath) Then IO.File.Delete(tempFilePath)
 
             ' Datenstrom zur Datei erstellen und in die Datei schreiben
-            Dim fsDoc As New FileStream(tempFilePath, FileMode.Create, FileAccess.Write)
-            fsDoc.Write(DocBytes, 0, DocBytes.Length)
-            fsDoc.Close()
+            Using fsDoc As New FileStream(tempFilePath, FileMode.Create, FileAccess.Write)
+                fsDoc.Write(DocBytes, 0, DocBytes.Length)
+            End Using
 
 
             Dim fi As FileInfo = New FileInfo(tempFilePath)
