@@ -430,9 +430,9 @@ Partial Class F_Auftrag
             End If
 
             If bolRowChange Then
-                ' Removes billing rows in which all four values are NULL, such as rows cleared
-                ' through IS_VISIBLE = 2.
-                cSql = "DELETE FROM AUFTRAG_RECH_DATA  WHERE ID_ADR IS NULL And PREIS_EINH IS NULL And ID_T_ME IS NULL And ID_VERTRAG_KOPF IS NULL "
+                ' Removes this order's billing rows in which all four values are NULL, such as rows
+                ' cleared through IS_VISIBLE = 2.
+                cSql = "DELETE FROM AUFTRAG_RECH_DATA  WHERE ID_ADR IS NULL And PREIS_EINH IS NULL And ID_T_ME IS NULL And ID_VERTRAG_KOPF IS NULL AND " & cFilter
                 C_Data.ExecuteSQL(cSql)
                 bolChange = True
             End If
