@@ -241,6 +241,8 @@ Partial Public Class F_BEVSchnitstelle
                     strGemapte = selectedFiles(i)
                 End If
             Next
+        Else
+            Exit Sub
         End If
 
         If strVerz = "" Then
@@ -263,11 +265,11 @@ Partial Public Class F_BEVSchnitstelle
         Dim bolValid As Boolean = False
         If objBEVService.SaveFiles = False Then
             C_MssgBox.ucMssgBox("Fehler" & vbNewLine & objBEVService.ErrMessage, ucMssgBoxTyp.MsgError, "", "")
-            Delete(CStr(intNewID))
+            C_Data.ExecuteSQL("wfp_BEV_ABFRAGEN_KOPF_DEL", C_Data.ParBindInt32("ID", intNewID))
             Exit Sub
         Else
             If objBEVService.ImportsGeodata = False Then
-                Delete(CStr(intNewID))
+                C_Data.ExecuteSQL("wfp_BEV_ABFRAGEN_KOPF_DEL", C_Data.ParBindInt32("ID", intNewID))
             Else
 
 
