@@ -208,6 +208,9 @@ Partial Public Class F_BRIRIVO_Annahmeschein
                 Catch ex As Exception
                     Meldung("FE-AD-07{" & vbCrLf & "}{" & ex.Message & "}", ucMssgBoxTyp.Fehler, "", "")
                 End Try
+            Else
+                Me.peBilder.Tag = ""
+                peBilder.EditValue = Nothing
             End If
         End If
 
@@ -261,8 +264,9 @@ Partial Public Class F_BRIRIVO_Annahmeschein
             Dim bUp As String = ""
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
                 bUp = SaveFileDialog1.FileName
-                peBilder.Image.Save(bUp)
+                peBilder.Image.Save(bUp, System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
+            SaveFileDialog1.Dispose()
             ' bUp stays empty when the dialog is cancelled, so the open prompt is skipped.
             If bUp <> "" Then
                 If Meldung("SI-G1-04", ucMssgBoxTyp.Frage, "", "") = vbYes Then
