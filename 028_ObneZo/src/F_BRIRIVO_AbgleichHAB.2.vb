@@ -126,6 +126,7 @@ Partial Public Class F_BRIRIVO_AbgleichHAB
     'Refresh gcHAB
     Private Sub RefreshData()
         ValvaLia.WaitFormDialog.ShowForm(Me, ColString("311"), ColString("205"))
+        Try
         ' Candidate notes are real, not cancelled, and not pre-freight or sub-freight copies.
         ' The LEFT JOIN to HAB with IS NULL keeps only notes that still have at least one
         ' detail row not yet booked to HAB. The user's access filter is appended.
@@ -238,6 +239,8 @@ Partial Public Class F_BRIRIVO_AbgleichHAB
                 End Select
             Next
         End With
-        ValvaLia.WaitFormDialog.CloseForm()
+        Finally
+            ValvaLia.WaitFormDialog.CloseForm()
+        End Try
     End Sub
 End Class
