@@ -78,7 +78,7 @@ Partial Public Class F_BRIRIVO_LSCH
         End If
         ' A new note (ID 0) starts in the first header field.
         If ID_Lieferschein = 0 Then
-            ucControlsLSCH.uchTA.Focus()
+            Me.ActiveControl = ucControlsLSCH.uchTA
         Else
             rcLieferschein.Focus()
         End If
