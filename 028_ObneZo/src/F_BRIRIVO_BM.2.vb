@@ -80,7 +80,7 @@ Partial Public Class F_BRIRIVO_BM
         'Fokus setzen
         If ID_BereitsMeldung = 0 Then
             ' ID 0 means a new notice, so input starts at the number field.
-            ucControlsBM.uctNummer.Focus()
+            Me.ActiveControl = ucControlsBM.uctNummer
         Else
             rcBereitsMeldung.Focus()
         End If
