@@ -230,12 +230,13 @@ Partial Class F_BRIRIVO_TA
                 ' This must be read before SaveData replaces IdTranspAuftrag. An ID of 0 means the
                 ' order is new.
                 isNewTransporter = IdTranspAuftrag = 0
-                IdTranspAuftrag = ucControlsTA.SaveData()
+                Dim idSaved As Integer = ucControlsTA.SaveData()
                 ' A return of 0 means the save did not happen. The form stays in edit mode and
                 ' bolSaveOK stays False.
-                If IdTranspAuftrag = 0 Then
+                If idSaved = 0 Then
                     Exit Sub
                 End If
+                IdTranspAuftrag = idSaved
                 ' 22.02.2022 - neu
                 ucEudrData.ModuleId = IdTranspAuftrag
                 ' The child controls get the saved header ID here, so a newly created order's free
