@@ -101,7 +101,7 @@ Partial Public Class F_CIM_AbgleichLfs
 
         Dim dt As DataTable = dsSource.Tables("DETAIL")
         Dim bolOK As Boolean = False
-
+        Try
         ' Rows Markieren
         For zk As Integer = 0 To lstID.Count - 1
             WaitFormDialog.SetWaitFormDescription(ColString("3658") & "  " & (zk + 1) & "/" & lstID.Count)
@@ -120,7 +120,9 @@ Partial Public Class F_CIM_AbgleichLfs
                 lstRep.AddRange(C_CIM.AbgleichLfs(ID_CIM_KOPF, ids))
             End If
         Next
+        Finally
         WaitFormDialog.CloseForm()
+        End Try
 
         If Not bolOK Then
             C_MssgBox.Meldung("FE-LG-28",,)
@@ -142,6 +144,7 @@ Partial Public Class F_CIM_AbgleichLfs
 
     Private Sub RefreshData()
         WaitFormDialog.ShowForm(Me, ColString("311"), ColString("205"))
+        Try
         ' neue Rohdaten holen 
         Dim pSQLsp As String = "wfp_CIM_LIEFERSCHEIN_ABGLEICH_DATA_SEL"
         ' A non-empty option overrides the default procedure name.
@@ -223,7 +226,9 @@ Partial Public Class F_CIM_AbgleichLfs
 
         gcCIM.DataSource = dtCIM
         gcCIM.ForceInitialize()
+        Finally
         WaitFormDialog.CloseForm()
+        End Try
 
     End Sub
 End Class
