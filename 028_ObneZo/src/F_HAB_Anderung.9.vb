@@ -313,7 +313,7 @@ Partial Public Class F_HAB_Anderung
                 If arlFields(i)(2).ToString.StartsWith("HAB_KOPF.") Then
                     sqlHabKopf = sqlHabKopf & "," & tmpValSQL
                 ElseIf arlFields(i)(2).ToString.StartsWith("HAB_KOPF_DEF.") Then
-                    sqlHabKopfDef = sqlHabKopfDef & IIf(sqlHabKopfDef = "", "", ",") & tmpValSQL
+                    If tmpValSQL <> "" Then sqlHabKopfDef = sqlHabKopfDef & IIf(sqlHabKopfDef = "", "", ",") & tmpValSQL
                 ElseIf arlFields(i)(2).ToString.StartsWith("HAB_KOPF_KAT_ADRESS_HABART.") Then
 
                     ' Only pairs with a real type (not empty, not 0) are kept for insert or
