@@ -52,7 +52,7 @@ Partial Class F_HAB
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck$"
-        Me.bbiVersandMailDruckBckg.Id = 136
+        Me.bbiVersandMailDruckBckg.Id = 152
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"

@@ -447,7 +447,7 @@ Partial Class F_HAB
         rcHAB.Items.AddRange(New DevExpress.XtraBars.BarItem() {rcHAB.ExpandCollapseItem, bbiNeu, bbiBearbeiten, bbiSpeichern, bbiAbbrechen, bbiLoschen, bbiClose, bbiPrintPreview, bbiExport, bbiExportToPDF, bbiExportToXLSX, bbiExportToHTML, bbiExportToText, bbiExportToMHT, bbiExportToXLS, bbiExportToRTF, bbiGmapRoute, bbiInfo, bbiHDSUbernehmen, bbiAllePolter, bbiPolterPosition, bbiEinzelstamm, BarButtonItem1, bbiExportMap, bbiStartPoint, bbiEndPoint, bbiShowRoute, bbiClerarRoute, bbiSpeichernClose, bbiRechDefault, bbiVertikal, bbiHorizontal, bbiMengen, bbiMantel, bbiDocNeu, bbiDocOpen, bbiDocLoschen, bciGesperrt, bciFreigaben, bbiAusfuhren, bbiModelleLos, bsiModel_SpaltenLos, bbiModellePolter, bsiModel_SpaltenPolter, bbiModelleHabdaten, bsiModel_SpaltenHabdaten, bbiHoehen, bbiAusdruckEinfachHolz, BarButtonItem2, bbiEmailHab, bsiRepTemplate, bbiCursorSteuerung, bbiFolgeFelder, bbiPreiskalkulation, bbiLosNeubildung, bbiAuftrag, bbiLieferschein, BarButtonItem3, bbiVersandMailDruck, bbiVersandMailDruckBckg, bbiHabZertAdd, bbiHabZertDelete, bbiHabZertFill, bbiCIM, bbiAlert, bciAbgeschlossen, bbiEUDR_Add, bbiEUDR_Del, bbiFensterEinstellen, bbiNHholzBuchen, bbiAktualisieren, bbiVermDokument, bbiEUDR_New, bbiNatural})
         rcHAB.LargeImages = svgImageLarge
         rcHAB.Location = New Drawing.Point(0, 0)
-        rcHAB.MaxItemId = 152
+        rcHAB.MaxItemId = 153
         rcHAB.Name = "rcHAB"
         rcHAB.PageHeaderItemLinks.Add(bbiInfo)
         rcHAB.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {rpMainMenu, rpWeitereFunktionen, rpExport})
