@@ -83,7 +83,7 @@ Partial Class ucHabTabKopfdaten
         Me.rcHAB.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcHAB.ExpandCollapseItem, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiClose, Me.bbiExportToPDF, Me.bbiExportToXLSX, Me.bbiExportToHTML, Me.bbiExportToText, Me.bbiExportToMHT, Me.bbiExportToXLS, Me.bbiExportToRTF, Me.bbiInfo, Me.bbiSpeichernClose, Me.bbiRechDefault, Me.bbiVertikal, Me.bbiHorizontal, Me.bbiDocNeu, Me.bbiDocOpen, Me.bbiDocLoschen, Me.bciGesperrt, Me.bciFreigaben, Me.bbiAusfuhren, Me.bbiAusdruckEinfachHolz, Me.bbiEmailHab, Me.bsiRepTemplate, Me.bbiPreiskalkulation, Me.bbiLosNeubildung, Me.bbiAuftrag, Me.bbiLieferschein, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg, Me.bbiHabZertFill, Me.bbiCIM, Me.bbiAlert, Me.bciAbgeschlossen, Me.bbiNHholzBuchen, Me.bbiAktualisieren, Me.bbiNatural})
         Me.rcHAB.LargeImages = Me.svgImageLarge
         Me.rcHAB.Location = New System.Drawing.Point(0, 0)
-        Me.rcHAB.MaxItemId = 152
+        Me.rcHAB.MaxItemId = 153
         Me.rcHAB.Name = "rcHAB"
         Me.rcHAB.PageHeaderItemLinks.Add(Me.bbiInfo)
         Me.rcHAB.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpWeitereFunktionen, Me.rpExport})
@@ -595,7 +595,7 @@ Partial Class ucHabTabKopfdaten
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck Background$"
-        Me.bbiVersandMailDruckBckg.Id = 136
+        Me.bbiVersandMailDruckBckg.Id = 152
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
