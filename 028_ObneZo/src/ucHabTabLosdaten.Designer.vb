@@ -120,7 +120,7 @@ Partial Class ucHabTabLosdaten
     Me.rcHAB.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcHAB.ExpandCollapseItem, Me.bbiNeu, Me.bbiBearbeiten, Me.bbiSpeichern, Me.bbiAbbrechen, Me.bbiLoschen, Me.bbiClose, Me.bbiPrintPreview, Me.bbiExport, Me.bbiExportToPDF, Me.bbiExportToXLSX, Me.bbiExportToHTML, Me.bbiExportToText, Me.bbiExportToMHT, Me.bbiExportToXLS, Me.bbiExportToRTF, Me.bbiInfo, Me.BarButtonItem1, Me.bbiStartPoint, Me.bbiEndPoint, Me.bbiShowRoute, Me.bbiClerarRoute, Me.bbiSpeichernClose, Me.bbiRechDefault, Me.bbiVertikal, Me.bbiHorizontal, Me.bbiDocNeu, Me.bbiDocOpen, Me.bbiDocLoschen, Me.bciGesperrt, Me.bciFreigaben, Me.bbiAusfuhren, Me.bbiModelleLos, Me.bsiModel_SpaltenLos, Me.bbiAusdruckEinfachHolz, Me.BarButtonItem2, Me.bbiEmailHab, Me.bsiRepTemplate, Me.bbiPreiskalkulation, Me.bbiLosNeubildung, Me.bbiAuftrag, Me.BarButtonItem3, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg, Me.bbiHabZertFill, Me.bbiAktualisieren, Me.beiFontZoom, Me.bbiNatural})
     Me.rcHAB.LargeImages = Me.svgImageLarge
     Me.rcHAB.Location = New System.Drawing.Point(0, 0)
-    Me.rcHAB.MaxItemId = 154
+    Me.rcHAB.MaxItemId = 155
     Me.rcHAB.Name = "rcHAB"
     Me.rcHAB.PageHeaderItemLinks.Add(Me.bbiInfo)
     Me.rcHAB.PageHeaderItemLinks.Add(Me.beiFontZoom)
@@ -734,7 +734,7 @@ Partial Class ucHabTabLosdaten
     'bbiVersandMailDruckBckg
     '
     Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck Background$"
-    Me.bbiVersandMailDruckBckg.Id = 136
+    Me.bbiVersandMailDruckBckg.Id = 154
     Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
     Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
     Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
