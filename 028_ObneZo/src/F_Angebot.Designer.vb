@@ -112,7 +112,7 @@ Partial Class F_Angebot
         Me.rcAngebot.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcAngebot.ExpandCollapseItem, Me.bbiClose, Me.bbiInfo, Me.bbiAusdruck, Me.bbiEmail, Me.BarButtonItem2, Me.BarButtonItem3, Me.BarButtonItem4, Me.bbiKundeAdr, Me.BarButtonItem6, Me.bbiAusdruckProbe, Me.BarToggleSwitchItem2, Me.BarButtonItem1, Me.BarEditItem1, Me.bbiKunde, Me.bbiHIZ, Me.bbiArtPos, Me.bbiArtSpalten, Me.bciGesperrt, Me.bbiAbschliessen, Me.bbiVertrag, Me.bbiPreise, Me.bbiReportPreview, Me.bsiRepTemplate, Me.bbiModelle, Me.bbiModel_Spalten, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg, Me.bbiZusTxt1Delete, Me.bbiZusTxt2Delete, Me.bbiAbschlagDelete, Me.bbiFensterEinstellen, Me.bbiAlert})
         Me.rcAngebot.LargeImages = Me.svgImageLarge
         Me.rcAngebot.Location = New System.Drawing.Point(0, 0)
-        Me.rcAngebot.MaxItemId = 45
+        Me.rcAngebot.MaxItemId = 46
         Me.rcAngebot.Name = "rcAngebot"
         Me.rcAngebot.PageHeaderItemLinks.Add(Me.bbiInfo)
         Me.rcAngebot.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
@@ -597,7 +597,7 @@ Partial Class F_Angebot
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck$"
-        Me.bbiVersandMailDruckBckg.Id = 39
+        Me.bbiVersandMailDruckBckg.Id = 45
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
