@@ -128,7 +128,7 @@ Partial Class F_Rech
         Me.rcRech.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcRech.ExpandCollapseItem, Me.bbiClose, Me.bbiInfo, Me.bbiAusdruck, Me.bbiEmail, Me.BarButtonItem3, Me.BarButtonItem4, Me.bbiKundeAdr, Me.BarButtonItem6, Me.bbiAusdruckProbe, Me.BarToggleSwitchItem2, Me.BarEditItem1, Me.bbiKunde, Me.bbiHIZ, Me.bbiArtPos, Me.bbiArtSpalten, Me.bbiLieferschein, Me.bciGesperrt, Me.bbiVertrag, Me.bbiPreise, Me.bbiReportPreview, Me.bsiRepTemplate, Me.bbiModelle, Me.bbiModel_Spalten, Me.bsiRepLieferTemplate, Me.bbiReportLieferPreview, Me.bbiKLRSaldo, Me.bbiAbschlagszahlung, Me.bciAbschlagZahlung, Me.bbiAutomAbrech, Me.bbiEditDocument, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg, Me.bbiSchnelldruck, Me.bbiAbschlagDelete, Me.bbiZusTxt1Delete, Me.bbiZusTxt2Delete, Me.bbiFensterEinstellen, Me.bbiAlert, Me.tgsEldat, Me.bbiXRechnung, Me.bbiZusTableHolz, Me.tgsHolzZusTabelle})
         Me.rcRech.LargeImages = Me.svgImageLarge
         Me.rcRech.Location = New System.Drawing.Point(0, 0)
-        Me.rcRech.MaxItemId = 63
+        Me.rcRech.MaxItemId = 64
         Me.rcRech.Name = "rcRech"
         Me.rcRech.PageHeaderItemLinks.Add(Me.bbiInfo)
         Me.rcRech.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpFunktion, Me.rpExport})
@@ -664,7 +664,7 @@ Partial Class F_Rech
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck Background$"
-        Me.bbiVersandMailDruckBckg.Id = 44
+        Me.bbiVersandMailDruckBckg.Id = 63
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
