@@ -128,7 +128,7 @@ Partial Class F_Vertrag
         Me.rcVertrag.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcVertrag.ExpandCollapseItem, Me.bbiKundeAdr, Me.bbiEmail, Me.bbiEmailVertrag, Me.bbiAusdruckProbe, Me.bbiAusdruck, Me.bbiInfo, Me.bbiClose, Me.bbiKunde, Me.bciGesperrt, Me.bciFreigaben, Me.bciAbgeschlossen, Me.bciAlleACL, Me.bbiSollmengeLiefer, Me.bbiKundeOhne, Me.bbiReportPreview, Me.bbiArtPos, Me.bbiArtSpalten, Me.bbiModelle, Me.bbiModel_Spalten, Me.bbiZugeord, Me.bciUnterschrift, Me.bsiRepTemplate, Me.bbiHRDPreisUpdate, Me.bciUnterschrift2, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg, Me.bbiFensterEinstellen, Me.bbiAlert, Me.bbiEUDR_Add, Me.bbiEUDR_Del, Me.bbiEUDR_New, Me.bciRahmenVertrag})
         Me.rcVertrag.LargeImages = Me.svgImageLarge
         Me.rcVertrag.Location = New System.Drawing.Point(0, 0)
-        Me.rcVertrag.MaxItemId = 47
+        Me.rcVertrag.MaxItemId = 48
         Me.rcVertrag.Name = "rcVertrag"
         Me.rcVertrag.PageHeaderItemLinks.Add(Me.bbiInfo)
         Me.rcVertrag.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpArtikelFenster, Me.rpExport})
@@ -630,7 +630,7 @@ Partial Class F_Vertrag
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck Background$"
-        Me.bbiVersandMailDruckBckg.Id = 39
+        Me.bbiVersandMailDruckBckg.Id = 47
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
