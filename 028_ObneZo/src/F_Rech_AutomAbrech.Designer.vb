@@ -91,7 +91,7 @@ Partial Class F_Rech_AutomAbrech
         Me.rcRechWaren.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.rcRechWaren.ExpandCollapseItem, Me.bbiNeu, Me.bbiBearbeiten, Me.bbiLoschen, Me.bbiPrintPreview, Me.bbiExport, Me.bbiClose, Me.bbiExportToPDF, Me.bbiExportToXLSX, Me.bbiExportToHTML, Me.bbiExportToText, Me.bbiExportToMHT, Me.bbiExportToXlS, Me.bbiExportToRTF, Me.bbiKopfdaten, Me.bbiKeine, Me.bbiAlle, Me.bbiStorno, Me.bbiTabellen, Me.bbiAusdruckProbe, Me.bbiAusdruck, Me.bbiZusText1, Me.bbiZusText2, Me.bbiAbschlag, Me.bsiRepTemplate, Me.bbiVertrag, Me.bbiFixpreis, Me.bbiOpenRech, Me.bbiOpenAdr, Me.bbiOpenVertrag, Me.btsiWB, Me.BarCheckItem1, Me.bbiAutomatGroup, Me.bsiModelle, Me.bbiAlleKreise, Me.bbiVersandMailDruck, Me.bbiVersandMailDruckBckg})
         Me.rcRechWaren.LargeImages = Me.svgImageLarge
         Me.rcRechWaren.Location = New System.Drawing.Point(0, 0)
-        Me.rcRechWaren.MaxItemId = 47
+        Me.rcRechWaren.MaxItemId = 48
         Me.rcRechWaren.Name = "rcRechWaren"
         Me.rcRechWaren.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.rpMainMenu, Me.rpExport})
         Me.rcRechWaren.Size = New System.Drawing.Size(890, 162)
@@ -402,7 +402,7 @@ Partial Class F_Rech_AutomAbrech
         'bbiVersandMailDruckBckg
         '
         Me.bbiVersandMailDruckBckg.Caption = "VersandMailDruck Background$"
-        Me.bbiVersandMailDruckBckg.Id = 46
+        Me.bbiVersandMailDruckBckg.Id = 47
         Me.bbiVersandMailDruckBckg.ImageOptions.ImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.ImageOptions.LargeImageKey = "actions_send"
         Me.bbiVersandMailDruckBckg.Name = "bbiVersandMailDruckBckg"
