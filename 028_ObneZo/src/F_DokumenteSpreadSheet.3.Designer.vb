@@ -439,7 +439,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown6 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown6 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonGalleryDropDownItem5 control.
@@ -457,7 +457,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown7 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown7 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonGalleryDropDownItem6 control.
@@ -475,7 +475,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown8 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown8 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonGalleryDropDownItem7 control.
@@ -493,7 +493,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown9 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown9 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' CommandBarGalleryDropDown10 control.
@@ -502,7 +502,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown10 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown10 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarSubItem4 control.
@@ -547,7 +547,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown1 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown1 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonGalleryDropDownItem2 control.
@@ -565,7 +565,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown2 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown2 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonGalleryDropDownItem3 control.
@@ -583,7 +583,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown3 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown3 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' CommandBarGalleryDropDown4 control.
@@ -592,7 +592,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown4 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown4 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' SpreadsheetCommandBarButtonItem48 control.
@@ -655,7 +655,7 @@ Partial Class F_DokumenteSpreadSheet
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents CommandBarGalleryDropDown5 As DevExpress.XtraSpreadsheet.UI.CommandBarGalleryDropDown
+    Protected WithEvents CommandBarGalleryDropDown5 As DevExpress.XtraBars.Commands.CommandBarGalleryDropDown
 
     '''<summary>
     ''' GalleryChangeStyleItem1 control.

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class F_DokumenteSpreadSheet
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

@@ -200,6 +200,29 @@ Public Class AdrJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub OfficeSpreadsheet_New_SavedUnderTheNameAskedFor()
+        Dim failures = InMainWindow(Function(m)
+                                        Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "DOK_OFFICE", False)
+                                        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_DokumenteOffice)().Single()
+                                        WithSteps(Sub() Click(f, "bbiNeuExcel"),
+                                                  StepOn(Of Global.ObneZo.F_DokumenteSpreadSheet)(Sub(w)
+                                                                                                      Click(w, "SpreadsheetCommandBarButtonItem146")
+                                                                                                      Click(w, "bbiClose")
+                                                                                                  End Sub),
+                                                  StepOn(Of CalneRio.F_InputBox)(Sub(w)
+                                                                                     Field(Of Control)(w, "txtEdit").Text = "Holzmengen"
+                                                                                     Field(Of DevExpress.XtraEditors.SimpleButton)(w, "bOK").PerformClick()
+                                                                                 End Sub))
+                                        f.Close()
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+        Dim d = DorlaVex.C_Data.Table("SELECT DOKUMENT, DOKUMENT_TYP, DOKUMENT_FILE FROM DOKUMENTE_OFFICE").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("Holzmengen.xlsx|EXCEL", d("DOKUMENT").ToString & "|" & d("DOKUMENT_TYP").ToString)
+        Assert.False(IsDBNull(d("DOKUMENT_FILE")))
+    End Sub
+
+    <Fact>
     Public Sub OfficeDocument_OpenedReadOnly_IsNotWrittenOnSave()
         ' A text opened read-only, changed and saved: it is not written.
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO DOKUMENTE_OFFICE (ID_ACL, DOKUMENT, DOKUMENT_TYP, DOKUMENT_FILE) VALUES (1, N'Holzliste.txt', N'DOC', @F)", DorlaVex.C_Data.ParBindVarBinary("F", System.Text.Encoding.Default.GetBytes("Holzliste Revier Nord")))
