@@ -42,6 +42,7 @@ Public Class F_HAB_HDS_Ubernehmen
 #End Region 'Grid
 
 
+    Me.ShowDialog()
     Return bolChange
   End Function
   Private Sub RefreshHab(SelID As Integer)
@@ -68,10 +69,10 @@ Public Class F_HAB_HDS_Ubernehmen
                                "T_ME.KURZ AS T_ME_KURZ," &
                                "HAB.UFAKT, " &
                                "HAB.KUBATUR " &
-                        "FROM (SELECT HAB.ID_T_HABART,HAB_KOPF.ID_ACL FROM HAB_KOPF INNER JOIN HAB ON HAB.ID_HAB_KOPF = HAB_KOPF.ID WHERE HAB_KOPF.ID = " & Id_HABKOPF & ") KOPF " &
+                        "FROM (SELECT HAB_KOPF.ID_T_HABART,HAB_KOPF.ID_ACL FROM HAB_KOPF WHERE HAB_KOPF.ID = " & Id_HABKOPF & ") KOPF " &
                         "INNER JOIN HAB_KOPF ON HAB_KOPF.ID_T_HABART <> KOPF.ID_T_HABART AND  HAB_KOPF.ID_ACL = KOPF.ID_ACL " &
-                        "INNER JOIN T_HABART ON T_HABART.ID = HAB.ID_T_HABART " &
                         "INNER JOIN HAB ON HAB.ID_HAB_KOPF = HAB_KOPF.ID " &
+                        "INNER JOIN T_HABART ON T_HABART.ID = HAB.ID_T_HABART " &
                         "LEFT JOIN HAB_LOS_KOPF ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF " &
                         "LEFT JOIN T_KLST ON T_KLST.ID = HAB.ID_T_KLST " &
                         "LEFT JOIN T_FARBE ON T_FARBE.ID = HAB.ID_T_FARBE " &
@@ -101,7 +102,7 @@ Public Class F_HAB_HDS_Ubernehmen
             ' be neither hidden nor moved.
             .Columns.Item(i).OptionsColumn.AllowShowHide = False
 
-            C_GridDX.FormatColChc(CType(gcHabdaten.DataSource.columns(i), DataColumn).DataType)
+            .Columns.Item(i).ColumnEdit = C_GridDX.FormatColChc(CType(gcHabdaten.DataSource.columns(i), DataColumn).DataType)
           Case "LISTENART"
             .Columns.Item(i).Caption = ColString.Item("431")
             .Columns.Item(i).OptionsColumn.AllowShowHide = False
