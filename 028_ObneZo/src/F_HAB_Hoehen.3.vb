@@ -211,7 +211,7 @@ Partial Public Class F_HAB_Hoehen
             ' ANTEIL holds fractions, so the summary is 1 at 100%. A sum of 0 is also accepted,
             ' meaning no shares were entered. For example, 0.5 + 0.5 passes, while 0.5 + 0.3 is
             ' rejected.
-            If Not varSum = 0 AndAlso Not varSum = 1 Then
+            If Not varSum = 0 AndAlso Math.Abs(CDbl(varSum) - 1) > 0.000001 Then
                 'Meldung FE-HE-14: Die Summe Volumen/Festmeter muss 100% ergeben! Bitte korrigieren Sie dies! $
                 Call C_MssgBox.Meldung("FE-HE-14", ucMssgBoxTyp.Information, "", "")
                 Exit Sub
