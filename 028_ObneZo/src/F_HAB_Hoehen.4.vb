@@ -42,9 +42,11 @@ Partial Public Class F_HAB_Hoehen
         End If
 
         ' The back value is averaged in only when it is above zero. An empty front value then
-        ' counts as 0 and is still halved, e.g. back 24 with front empty gives 12.00.
-        If ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 Then
+        ' leaves the back value alone, e.g. back 24 with front empty gives 24.00.
+        If ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 AndAlso ucnLang_A_v.Value <> "" Then
             ucnLang_A.Value = c_format.to_string((CDbl(IIf(ucnLang_A_v.Value = "", 0, ucnLang_A_v.Value)) + ucnLang_A_h.Value) / 2, "0.00")
+        ElseIf ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 Then
+            ucnLang_A.Value = c_format.to_string(CDbl(ucnLang_A_h.Value), "0.00")
         Else
             ucnLang_A.Value = ucnLang_A_v.Value
         End If
@@ -56,14 +58,13 @@ Partial Public Class F_HAB_Hoehen
         End If
 
         If ucnLang_B_h.Value <> "" AndAlso ucnLang_B_h.Value > 0 Then
-            ucnLang_B.Value = c_format.to_string((CDbl(IIf(ucnLang_B_v.Value = "", 0, ucnLang_B_v.Value)) + ucnLang_B_h.Value) / 2, "0.00")
+            ucnLang_B.Value = c_format.to_string((CDbl(IIf(ucnLang_B_v.Value = "", ucnLang_B_h.Value, ucnLang_B_v.Value)) + ucnLang_B_h.Value) / 2, "0.00")
         Else
             ucnLang_B.Value = ucnLang_B_v.Value
         End If
 
-        ' Volumes are computed only when the front grid has at least one height. Back heights
-        ' alone give 0 here, even though they were included in the mean.
-        If CalcCnt <> 0 Then
+        ' Volumes are computed only when either grid has at least one height.
+        If CalcCnt + CalcCnt2 <> 0 Then
             If (ucnHohe_A.Value = "") Or (ucnLang_A.Value = "") Or (ucnHolzL.Value = "") Then
                 txtVolA.Text = ""
             Else
