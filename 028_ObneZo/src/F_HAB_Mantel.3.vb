@@ -174,6 +174,7 @@ Partial Public Class F_HAB_Mantel
                 Dim Row As DataRow
                 '---------- wait
                 SplashScreenManager.ShowForm(Me, GetType(WaitForm), True, True, False)
+                Try
                 SplashScreenManager.Default.SetWaitFormCaption("Dateninitialisierung...")
                 ' These are row handles of the selected rows. Each database ID is read from its
                 ' handle, and the progress text shows a one-based count such as "3 / 10".
@@ -227,9 +228,11 @@ Partial Public Class F_HAB_Mantel
                     'dbaccess ausführen
                     C_Data.ExecuteSQL("UPDATE HAB_MANTEL SET " & strWert & " WHERE ID = " & ID)
                 Next
-                ' The wait form stays open for the whole loop and is closed only after every
-                ' selected row has been updated.
+                ' The wait form stays open for the whole loop and is closed once the loop ends,
+                ' also when a row cannot be updated.
+                Finally
                 SplashScreenManager.CloseForm(False)
+                End Try
             End If
             ' Series mode always ends after a save, whether or not any row was updated.
             bciSerien.Checked = False
