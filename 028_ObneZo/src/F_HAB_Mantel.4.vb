@@ -337,7 +337,7 @@ Partial Public Class F_HAB_Mantel
 
             ' After a split, the diameter is always shown as a whole number, and an empty text is
             ' shown as 0.
-            Me.ucnDm.Text = CalbeTra.c_format.to_string(CDbl(IIf(Trim(Me.ucnDm.Text) = "", "0", Me.ucnDm.Text)), "#0")
+            If InStr(1, Me.ucnDm.Text, strDot) = 0 Then Me.ucnDm.Text = CalbeTra.c_format.to_string(CDbl(IIf(Trim(Me.ucnDm.Text) = "", "0", Me.ucnDm.Text)), "#0")
 
         End If
 
@@ -384,9 +384,12 @@ Partial Public Class F_HAB_Mantel
         'markierter Zeilen im Sortimentsgrid
         If gvMantel.SelectedRowsCount = 0 And bciSerien.Checked = True Then
             bciSerien.Checked = False
-        Else
+        ElseIf bciSerien.Checked = True Then
             EnableButtons(False)
             EnableSerien(True)
+        Else
+            EnableSerien(False)
+            EnableButtons(True)
         End If
     End Sub
 End Class
