@@ -76,7 +76,7 @@ Partial Public Class F_HAB_Mengen
 
         ' ShowDialog blocks until the form closes. A modal form is not disposed on close, so the
         ' controls below still hold the user's final values.
-        ShowDialog()
+        bolRtn = (ShowDialog() = System.Windows.Forms.DialogResult.OK)
 
         ' In read-only mode pCl_Menge is left exactly as passed in, so any edits made in the
         ' dialog are discarded.
