@@ -326,7 +326,7 @@ Partial Public Class F_HAB_Mengen
         ' division in the factor handler, 12.5 / 0.700006, round back to 17.857. The empty check
         ' must come first because CDbl fails on an empty string. An empty or zero quantity changes
         ' nothing, which also keeps the division away from zero.
-        If ucnMengeAtto.Value.ToString <> "" AndAlso CDbl(ucnMengeAtto.Value) <> 0 Then
+        If tsAtto.IsOn = True AndAlso ucnMengeAtto.Value.ToString <> "" AndAlso CDbl(ucnMengeAtto.Value) <> 0 Then
             If tsAtto.IsOn = True Then
                 If ucnKubatur.Value <> "" AndAlso ucnMengeAtto.Value <> "" Then
                     ucnUFaktAtto.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeAtto.Value), 6, MidpointRounding.AwayFromZero)
@@ -340,7 +340,7 @@ Partial Public Class F_HAB_Mengen
     End Sub
 
     Private Sub ucnMengeMWH_ValueChanged() Handles ucnMengeMWH.ValueChanged
-        If ucnMengeMWH.Value.ToString <> "" AndAlso CDbl(ucnMengeMWH.Value) <> 0 Then
+        If tsMWH.IsOn = True AndAlso ucnMengeMWH.Value.ToString <> "" AndAlso CDbl(ucnMengeMWH.Value) <> 0 Then
             If tsMWH.IsOn = True Then
                 If ucnKubatur.Value <> "" AndAlso ucnMengeMWH.Value <> "" Then
                     ucnUFaktMWH.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeMWH.Value), 6, MidpointRounding.AwayFromZero)
@@ -354,7 +354,7 @@ Partial Public Class F_HAB_Mengen
     End Sub
 
     Private Sub ucnMengeLutro_ValueChanged() Handles ucnMengeLutro.ValueChanged
-        If ucnMengeLutro.Value.ToString <> "" AndAlso CDbl(ucnMengeLutro.Value) <> 0 Then
+        If tsLutro.IsOn = True AndAlso ucnMengeLutro.Value.ToString <> "" AndAlso CDbl(ucnMengeLutro.Value) <> 0 Then
             If tsLutro.IsOn = True Then
                 If ucnKubatur.Value <> "" AndAlso ucnMengeLutro.Value <> "" Then
                     ucnUFaktLutro.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeLutro.Value), 6, MidpointRounding.AwayFromZero)
@@ -368,7 +368,7 @@ Partial Public Class F_HAB_Mengen
     End Sub
 
     Private Sub ucnMengeRM_ValueChanged() Handles ucnMengeRM.ValueChanged
-        If ucnMengeRM.Value.ToString <> "" AndAlso CDbl(ucnMengeRM.Value) <> 0 Then
+        If tsRM.IsOn = True AndAlso ucnMengeRM.Value.ToString <> "" AndAlso CDbl(ucnMengeRM.Value) <> 0 Then
             If tsRM.IsOn = True Then
                 If ucnKubatur.Value <> "" AndAlso ucnMengeRM.Value <> "" Then
                     ucnUFaktRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeRM.Value), 6, MidpointRounding.AwayFromZero)
@@ -382,7 +382,7 @@ Partial Public Class F_HAB_Mengen
     End Sub
 
     Private Sub ucnMengeSRM_ValueChanged() Handles ucnMengeSRM.ValueChanged
-        If ucnMengeSRM.Value.ToString <> "" AndAlso CDbl(ucnMengeSRM.Value) <> 0 Then
+        If tsSRM.IsOn = True AndAlso ucnMengeSRM.Value.ToString <> "" AndAlso CDbl(ucnMengeSRM.Value) <> 0 Then
             If tsSRM.IsOn = True Then
                 If ucnKubatur.Value <> "" AndAlso ucnMengeSRM.Value <> "" Then
                     ucnUFaktSRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeSRM.Value), 6, MidpointRounding.AwayFromZero)
