@@ -48,7 +48,7 @@ Partial Public Class F_HAB_Mengen
             ' The factor is the volume divided by the quantity, rounded to 6 places. For example,
             ' 12 / 8 gives 1.5.
             ucnUFaktTransp.Value = Math.Round(ucnKubatur.Value / ucnMengeTransp.Value, 6, MidpointRounding.AwayFromZero)
-        Else
+        ElseIf tsTransp.IsOn Then
             ucnUFaktTransp.Value = ""
         End If
     End Sub
