@@ -26,8 +26,6 @@ Partial Public Class F_HAB_NEW
         ' size the user already sees.
         fontZoomFactor = WindowsFormsSettings.DefaultFont.Size
 
-        IdHabKopf = 10927
-
         LoadFormStrings("ucControlsHabKopf")
         LoadFormStrings("ucControlsHabKopfFree")
 
@@ -218,7 +216,7 @@ Partial Public Class F_HAB_NEW
             Umlauf = Split(dt.Rows(0).Item("MODEL").ToString, ";")
             For I As Integer = 0 To Umlauf.Length - 1
                 ControlName = Umlauf(I)
-                Dim ControlFind = Me.Controls.Find(ControlName, True).FirstOrDefault
+                Dim ControlFind = If(ControlName <> "", Me.Controls.Find(ControlName, True).FirstOrDefault, Nothing)
                 If ControlFind IsNot Nothing Then
                     If ControlFind IsNot Nothing Then
                         Dim teditItem As LayoutControlItem = lcMainKopf.GetItemByControl(ControlFind)
