@@ -289,9 +289,9 @@ Partial Public Class F_HAB_Natural
 
         End With
 
-        Me.gvHabdaten.ClearGrouping()
-        Me.gcHabdaten.ForceInitialize()
-        Me.gvHabdaten.OptionsSelection.EnableAppearanceFocusedCell = False
+        Me.gvKopf.ClearGrouping()
+        Me.gcKopf.ForceInitialize()
+        Me.gvKopf.OptionsSelection.EnableAppearanceFocusedCell = False
 
     End Sub
     Private Sub RefreshHabLosKopf(pSelID As Integer)
