@@ -230,6 +230,10 @@ Partial Public Class F_HAB_Natural
         End With
     End Sub
 
+    Private Sub uchQuasator_ValueChanged() Handles uchQuasator.ValueChanged
+        uchQuasator_VisibleChanged(uchQuasator, EventArgs.Empty)
+    End Sub
+
     Private Sub uchQuasator_VisibleChanged(sender As Object, e As EventArgs) Handles uchQuasator.VisibleChanged
         With uccQuasator
             .Enabled = uchQuasator.Value = ""
