@@ -173,7 +173,7 @@ Partial Public Class F_HAB_Preiskalkulation
 		For mainLoop As Integer = 0 To abgvEdit.RowCount - 1
 			Dim DatasourceRowIndex As Integer
 
-			DatasourceRowIndex = abgvEdit.GetDataSourceRowIndex(mainLoop)
+			DatasourceRowIndex = abgvEdit.GetRowHandle(abgvEdit.GetDataSourceRowIndex(mainLoop))
 
 			If DatasourceRowIndex >= 0 Then
 
