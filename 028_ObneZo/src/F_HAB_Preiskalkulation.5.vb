@@ -62,6 +62,7 @@ Partial Public Class F_HAB_Preiskalkulation
             " AND ISNULL(A.ID_T_HOLZART,0)  = ISNULL(HAB.ID_T_HOLZART,0)" &
             " AND ISNULL(A.ID_T_HOLZSORTE,0)  = ISNULL(HAB.ID_T_HOLZSORTE,0)" &
             " AND ISNULL(A.ID_T_GKL,0)  = ISNULL(HAB.ID_T_GKL,0)" &
+            " AND ISNULL(A.ID_T_ME,0)  = ISNULL(HAB.ID_T_ME,0)" &
             " AND ISNULL(A.ID_T_STKL,0)  = ISNULL(HAB.ID_T_STKL,0)" & IIf(btsiLange.Checked, " AND ISNULL(A.LAENGE,0)  = ISNULL(HAB.LAENGE,0)", "")
         For i As Integer = 0 To dtKa.Rows.Count - 1
             ' Reset here and set below when any row for this partner carries a different currency.
@@ -89,7 +90,9 @@ Partial Public Class F_HAB_Preiskalkulation
                 strSq = strSq & String.Format(" AND  ISNULL(H2.BELEG{0},9999) = ISNULL(H.BELEG{0},9999)" &
                                               " AND ISNULL(H2.ID_T_ME{0},0) = ISNULL(H.ID_T_ME{0},0)" &
                                               " AND ISNULL(H2.PREIS_EINH{0},0) = ISNULL(H.PREIS_EINH{0},0)" &
-                                              " AND ISNULL(H2.ABSCH_PRE_EIN{0},0) = ISNULL(H.ABSCH_PRE_EIN{0},0) ", .Item("ID").ToString)
+                                              " AND ISNULL(H2.ABSCH_PRE_EIN{0},0) = ISNULL(H.ABSCH_PRE_EIN{0},0) " &
+                                              " AND ISNULL(H2.ID_T_WAEHRUNG{0},0) = ISNULL(H.ID_T_WAEHRUNG{0},0)" &
+                                              " AND ISNULL(H2.KURS{0},0) = ISNULL(H.KURS{0},0) ", .Item("ID").ToString)
             End With
         Next
         ' IDS holds the record IDs of the group as a list with a leading comma, for example
@@ -98,9 +101,13 @@ Partial Public Class F_HAB_Preiskalkulation
             "(SELECT ','+CAST(A.ID as nvarchar)" & strSq & " Group By A.ID Order By A.ID For Xml PATH('') ) AS IDS"
         ' #HTMP must exist for the next query and is dropped right after it.
         C_Data.ExecuteSQL(strInto & " INTO #HTMP" & strFrom & " WHERE " & strFilter)
-        Dim dt As DataTable = C_Data.Table(strSelect & " FROM #HTMP H LEFT JOIN HAB ON HAB.ID = H.ID LEFT JOIN T_HABART ON T_HABART.ID = HAB.ID_T_HABART LEFT JOIN T_HOLZART ON T_HOLZART.ID = HAB.ID_T_HOLZART LEFT JOIN T_HOLZSORTE ON T_HOLZSORTE.ID = HAB.ID_T_HOLZSORTE LEFT JOIN T_GKL ON T_GKL.ID = HAB.ID_T_GKL LEFT JOIN T_STKL ON T_STKL.ID = HAB.ID_T_STKL LEFT JOIN T_ME ON T_ME.ID = HAB.ID_T_ME" &
+        Dim dt As DataTable
+        Try
+            dt = C_Data.Table(strSelect & " FROM #HTMP H LEFT JOIN HAB ON HAB.ID = H.ID LEFT JOIN T_HABART ON T_HABART.ID = HAB.ID_T_HABART LEFT JOIN T_HOLZART ON T_HOLZART.ID = HAB.ID_T_HOLZART LEFT JOIN T_HOLZSORTE ON T_HOLZSORTE.ID = HAB.ID_T_HOLZSORTE LEFT JOIN T_GKL ON T_GKL.ID = HAB.ID_T_GKL LEFT JOIN T_STKL ON T_STKL.ID = HAB.ID_T_STKL LEFT JOIN T_ME ON T_ME.ID = HAB.ID_T_ME" &
                                            strGroupBy & " ORDER BY T_HABART.LDNR,T_HOLZART.KURZ,T_HOLZSORTE.KURZ,T_GKL.KURZ,T_STKL.KURZ" & IIf(btsiLange.Checked, ",HAB.LAENGE", ""))
-        C_Data.ExecuteSQL("DROP TABLE #HTMP")
+        Finally
+            C_Data.ExecuteSQL("DROP TABLE #HTMP")
+        End Try
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim s, s2 As String
             s = ""
