@@ -47,7 +47,7 @@ Partial Public Class F_HAB_Preiskalkulation
                                "SELECT HAB.ID,(CASE WHEN R.ID_HAB IS NOT NULL THEN R.ID_T_ME ELSE H.ID_T_ME END),(CASE WHEN R.ID_HAB IS NOT NULL THEN R.PREIS_EINH ELSE H.PREIS_EINH END) " &
                                "FROM HAB " &
                                "LEFT JOIN #PREIS_RECH R ON R.ID_HAB = HAB.ID AND R.ID_T_KAT_ADRESS = " & intIdHrd &
-                               " LEFT JOIN #HRD        H ON H.ID_HAB = HAB.ID AND H.ID_T_KAT_ADRESS = " & intIdHrd & strID_HAB & " AND (R.ID_HAB IS NOT NULL OR H.ID_HAB IS NOT NULL)" & vbCrLf &
+                               " LEFT JOIN #HRD        H ON H.ID_HAB = HAB.ID AND H.ID_T_KAT_ADRESS = " & intIdHrd & strID_HAB & " AND (CASE WHEN R.ID_HAB IS NOT NULL THEN R.PREIS_EINH ELSE H.PREIS_EINH END) IS NOT NULL" & vbCrLf &
                                "INSERT INTO HAB_RECH_DATA (ID_HAB,ID_T_KAT_ADRESS,ID_USERS,ID_USERS_ANDERUNG)" & vbCrLf &
                                " SELECT K.ID_HAB," & intIdStamm & "," & LanviVo.C_SharedData.ID_User & "," & LanviVo.C_SharedData.ID_User &
                                " FROM #KOPIE K " &
