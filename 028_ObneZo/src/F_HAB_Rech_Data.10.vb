@@ -43,10 +43,10 @@ Partial Public Class F_HAB_Rech_Data
 
             ' Numeric lot numbers sort by value, not by text. Non-numeric ones become NULL and
             ' sort first in ascending order, so "10", "2", "A" lists as "A", "2", "10".
-            dtLos = C_Data.Table("SELECT ID,LOSNR FROM HAB_LOS_KOPF WHERE ID_HAB_KOPF = " & CType(IdHabKopf, String) & " ORDER BY CASE WHEN ISNUMERIC(LOSNR) = 1 THEN CAST(LOSNR as integer) ELSE NULL END")
+            dtLos = C_Data.Table("SELECT ID,LOSNR FROM HAB_LOS_KOPF WHERE ID_HAB_KOPF = " & CType(IdHabKopf, String) & " ORDER BY CASE WHEN ISNUMERIC(LOSNR) = 1 THEN TRY_CONVERT(float, LOSNR) ELSE NULL END")
 
             ' Pile numbers are sorted with the same numeric-first rule as the lot numbers.
-            dtPolter = C_Data.Table("SELECT ID,NUMMER FROM POLTER WHERE ID_HAB_KOPF = " & CType(IdHabKopf, String) & " ORDER BY CASE WHEN ISNUMERIC(NUMMER) = 1 THEN CAST(NUMMER as integer) ELSE NULL END")
+            dtPolter = C_Data.Table("SELECT ID,NUMMER FROM POLTER WHERE ID_HAB_KOPF = " & CType(IdHabKopf, String) & " ORDER BY CASE WHEN ISNUMERIC(NUMMER) = 1 THEN TRY_CONVERT(float, NUMMER) ELSE NULL END")
 
             ' The ID_HAB_WAREN = 0 filter sits in the ON clause, not in WHERE. This keeps every
             ' allowed invoice category as a row, with empty values where no matching data exists.
