@@ -146,9 +146,9 @@ Partial Public Class F_HAB_Rech_Data
         RefreshDef(d2)
 
         ' TabPages disablen, wenn keine Daten vorhanden sind
-        Dim tmpTable2 As DataTable = DALCore.Table("Select SUM(Case When 'LISTE' IN (C1,C2,C3) THEN 1 ELSE 0 END) as LISTE," &
-            "SUM(CASE WHEN 'LOS' IN (C1,C2,C3) THEN 1 ELSE 0 END) as LOS,SUM(CASE WHEN 'POLTER' IN (C1,C2,C3) THEN 1 ELSE 0 END) as POLTER," &
-            "SUM(CASE WHEN 'EINZEL' IN (C1,C2,C3) THEN 1 ELSE 0 END) as EINZEL" &
+        Dim tmpTable2 As DataTable = DALCore.Table("Select ISNULL(SUM(Case When 'LISTE' IN (C1,C2,C3) THEN 1 ELSE 0 END),0) as LISTE," &
+            "ISNULL(SUM(CASE WHEN 'LOS' IN (C1,C2,C3) THEN 1 ELSE 0 END),0) as LOS,ISNULL(SUM(CASE WHEN 'POLTER' IN (C1,C2,C3) THEN 1 ELSE 0 END),0) as POLTER," &
+            "ISNULL(SUM(CASE WHEN 'EINZEL' IN (C1,C2,C3) THEN 1 ELSE 0 END),0) as EINZEL" &
             " FROM (SELECT UPPER(ISNULL(T_KAT_ADRESS.UPD_RECH_KUNDE,'Einzel')) AS C1," &
                 "UPPER(ISNULL(T_KAT_ADRESS.UPD_RECH_PREIS,'Einzel')) AS C2," &
                 "UPPER(ISNULL(T_KAT_ADRESS.UPD_RECH_MWST,'Einzel')) AS C3" &
@@ -281,9 +281,9 @@ Partial Public Class F_HAB_Rech_Data
         gv = Nothing
 
         ' Wg. Problemen mit dem GroupBox Tab und dem Grabändern wird das Gruppieren bei der Nutzung aufgehoben
-        gvHabdaten.ClearGrouping()
+        gvKopf.ClearGrouping()
 
-        gcHabdaten.ForceInitialize()
-        gvHabdaten.OptionsSelection.EnableAppearanceFocusedCell = False
+        gcKopf.ForceInitialize()
+        gvKopf.OptionsSelection.EnableAppearanceFocusedCell = False
     End Sub
 End Class
