@@ -35,6 +35,7 @@ Partial Public Class F_HAB_Rech_Data
         Dim idPolter As Integer = 0
         Dim idHab As Integer = 0
         C_Data.ExecuteSQL("CREATE TABLE #tmpID_HAB_RECH_DATA(ID INT)")
+        Try
         For j = 0 To 3
             strWhere = ""
             Select Case j
@@ -157,7 +158,9 @@ Partial Public Class F_HAB_Rech_Data
         If C_Data.Table("SELECT TOP 1 ID FROM #tmpID_HAB_RECH_DATA").Rows.Count <> 0 Then
             c_hab.SetVertragArray(Me, "HAB_RECH_DATA.ID IN (SELECT ID FROM #tmpID_HAB_RECH_DATA)", 0, "HAB")
         End If
+        Finally
         C_Data.ExecuteSQL("DROP TABLE #tmpID_HAB_RECH_DATA")
+        End Try
         If bolUpdAdr Then
             Dim objTable As DataTable
             Dim strVertrag As String
