@@ -81,7 +81,7 @@ Partial Public Class F_HAB_Rech_Data
                                 For i1 As Integer = 0 To gv.RowCount - 1
                                     ' Rows with IS_VISIBLE = 2 skip the lookup and go straight to
                                     ' the clearing check below.
-                                    If gv.GetRowCellValue(i1, "IS_VISIBLE") = 2 Then
+                                    If gv.GetRowCellValue(i1, "IS_VISIBLE") = 2 OrElse gv.GetRowCellValue(i1, "T_KAT_ADRESS_ID").ToString = "" Then
                                         rows = Nothing
                                     Else
                                         rows = tblAdr.Select("ID_T_KAT_ADRESS = " & gv.GetRowCellValue(i1, "T_KAT_ADRESS_ID"))
@@ -133,8 +133,9 @@ Partial Public Class F_HAB_Rech_Data
                 sender.parent.mainview.SetFocusedRowCellValue("ADR_ID", "")
                 sender.parent.mainview.SetFocusedRowCellValue("KURZBEZEICHNUNG", "")
                 ' The entry is keyed by the focused article and the address category. This DELETE
-                ' only runs at the shared ExecuteSQL further down.
+                ' runs right here.
                 sqlWhere = "DELETE FROM #HWRD" & IdHabKopf & " WHERE ID_HAB_WAREN = " & gvArtikel.GetFocusedRowCellValue("ID") & " AND ID_T_KAT_ADRESS = " & gvDef_Artikel.GetFocusedRowCellValue("ID_T_KAT_ADRESS")
+                C_Data.ExecuteSQL(sqlWhere)
 
                 'INCOTERM_MATRIX:
                 gvDef_Artikel.SetFocusedRowCellValue("MENGE", DBNull.Value)
