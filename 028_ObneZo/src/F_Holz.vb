@@ -8,6 +8,7 @@ Partial Public Class F_Holz
     Private bolReadOnly As Boolean = False
     Private bolIsNew As Boolean = False
     Private bolIsEditMode As Boolean = False
+    Private bolOwnsLock As Boolean = False
     Dim ColString As Collection = WfpLocCore.C_Loc.LoadColString(0, "205,311", "")
     Dim tabsForRefresh As New HashSet(Of String)
 
@@ -30,9 +31,12 @@ Partial Public Class F_Holz
     ''' read-only instead of failing.
     ''' </summary>
     Private Sub Run(ByRef pIdHabKopfByRef As Integer, ByVal pReadOnly As Boolean, ByVal pAction As String, ByVal pModal As Boolean)
+        ' An MDI caller takes the lock itself and passes read-only when it could not get it.
+        bolOwnsLock = pModal OrElse Not pReadOnly
         If pModal AndAlso pIdHabKopfByRef > 0 Then
             If Not LanviVo.C_Lock.LockOn("ID_HAB_KOPF", pIdHabKopfByRef) Then
                 pReadOnly = True
+                bolOwnsLock = False
             End If
         End If
 
@@ -334,7 +338,7 @@ Partial Public Class F_Holz
                     End If
                 End If
             End If
-            If Not bolReadOnly Then
+            If bolOwnsLock Then
                 LanviVo.C_Lock.LockOff("ID_HAB_KOPF", IdHabKopf)
             End If
 
