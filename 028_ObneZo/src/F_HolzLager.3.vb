@@ -553,10 +553,9 @@ Partial Public Class F_HolzLager
         ' Verschieben der Positionsmarke
         If Id_HolzLager AndAlso (e.Button = Windows.Forms.MouseButtons.Left And CurrentMarker IsNot Nothing And IsDraggingMarker) Then
 
-            Dim coordWgs84 As New C_CoordWGS84(uctGeoPositionLat.Value, uctGeoPositionLong.Value)
-
             ' Verschieben der Marke:
             CurrentMarker.Position = MapControl.FromLocalToLatLng(e.X, e.Y)
+            Dim coordWgs84 As New C_CoordWGS84(CurrentMarker.Position.Lat, CurrentMarker.Position.Lng)
             CurrentMarker.ToolTipText = coordWgs84.ToString
 
             uctGeoPositionLat.Value = CurrentMarker.Position.Lat
