@@ -92,11 +92,13 @@ Partial Public Class F_HtmlPreviewEdit
 
         Dim dtModels = LoadConfigModelsTable()
 
-        ' The flag is not used. Both buttons get the same Name, the row count plus one, and
-        ' getConfigId later reads that Name back as the configuration ID. For example, with two
-        ' stored rows both get 3.
+        ' Each button gets as Name the ID of the stored row of its kind, or -1 if there is none,
+        ' and getConfigId later reads that Name back as the configuration ID.
         Dim newModelName = Function(pIsGlobal As Boolean) As Integer
-                               Return dtModels.Rows.Count + 1
+                               For Each r As DataRow In dtModels.Rows
+                                   If CBool(r("IST_GLOBAL")) = pIsGlobal Then Return CInt(r("ID"))
+                               Next
+                               Return -1
                            End Function
 
 
@@ -360,7 +362,7 @@ Partial Public Class F_HtmlPreviewEdit
 
         Else
             Dim dt = C_Data.Table("SELECT ID,LDNR, TYPE, NAME, COLUMN_IDS, ID_STRINGS, SQL_COMMAND FROM EINST_HTML_PREVIEW_SECTION " &
-                                       "WHERE ID_EINST_HTML_PREVIEW = " & CStr(id) & "ORDER BY LDNR")
+                                       "WHERE ID_EINST_HTML_PREVIEW = " & CStr(id) & " ORDER BY LDNR")
             ' If no table is returned, an empty one with the expected columns is used.
             _sections = If(dt, BuildEmptySectionsTable())
         End If
