@@ -178,11 +178,11 @@ Partial Public Class F_IZ_Ribb
                         End If
                     Next
 
-                    ' The filters for grouped columns come from the parent of the focused row.
+                    ' The filters for grouped columns come from the data row of the focused row.
                     ' When that handle yields no DataRow, those filters are left out.
                     If Me.gvIZ.GroupCount > 0 Then
 
-                        Dim lngParentHandle As Integer = Me.gvIZ.GetParentRowHandle(Me.gvIZ.FocusedRowHandle)
+                        Dim lngParentHandle As Integer = Me.gvIZ.FocusedRowHandle
                         Dim drwParentRow As DataRow = Me.gvIZ.GetDataRow(lngParentHandle)
 
                         If drwParentRow IsNot Nothing Then
