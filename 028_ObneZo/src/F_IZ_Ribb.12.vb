@@ -136,8 +136,11 @@ Partial Public Class F_IZ_Ribb
         If colValID.Count = 0 Then Exit Sub
         '_____________________________________________________________________________________
 
+        Dim bolRefresh As Boolean = False
+
         C_Data.ExecuteSQL("CREATE TABLE #IZ_ADD (ID int)")
 
+        Try
         For lngLoop As Integer = 0 To colValID.Count - 1
             ' Entries are either a complete SELECT or a single ID. The "SELECT " prefix decides
             ' whether the entry is inserted as a query or as a VALUES row.
@@ -147,8 +150,6 @@ Partial Public Class F_IZ_Ribb
                 C_Data.ExecuteSQL("INSERT INTO #IZ_ADD (ID) VALUES (" & colValID(lngLoop) & ")")
             End If
         Next lngLoop
-
-        Dim bolRefresh As Boolean = False
 
         '_________________________________________________________________________________________
         Select Case TypIZ
@@ -406,6 +407,10 @@ Partial Public Class F_IZ_Ribb
                 bolRefresh = True
         End Select
         '_____________________________________________________________________________________
+        Catch
+            C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
+            Throw
+        End Try
 
         C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
         '_____________________________________________________________________________________
