@@ -216,7 +216,7 @@ Partial Public Class F_IZ_Ribb
         tbl = DorlaVex.C_Data.Table("SELECT A.ID_ADR FROM HAB_WAREN_RECH_DATA A INNER JOIN #IZ_ADD ON #IZ_ADD.ID = A.ID GROUP BY A.ID_ADR")
         ' The added goods rows must share exactly one address. No match or several addresses
         ' blocks adding.
-        If tbl.Rows.Count = 1 Then
+        If tbl.Rows.Count = 1 AndAlso Not IsDBNull(tbl.Rows(0)(0)) Then
             lngIdAdrR = tbl.Rows(0)(0)
         Else
             C_MssgBox.Meldung("FE-RE-26", ucMssgBoxTyp.Warnung, "", "")
