@@ -209,6 +209,7 @@ Partial Public Class F_IZ_Ribb
 
                 If gvIZ2.IsRowSelected(gvIZ2.GetVisibleRowHandle(RowIndex)) = True Then
                     Dim dr As DataRow = gvIZ2.GetDataRow(gvIZ2.GetVisibleRowHandle(RowIndex))
+                    Sql = C_Gen.GetColumn(C_Gen.TypGen(TypIZ), SelFieldID, False, False, "")
 
                     Select Case TypIZ
                         Case "ABRECHNUNG"
