@@ -239,6 +239,7 @@ Partial Public Class F_IZ_Ribb
                 If gvIZ.FilterPanelText = "" Then
                     ' Alle Satze der momentanen Where-Bedingung
                     sql = "INSERT INTO #IZ_ADD (ID) SELECT " & strFieldId & " FROM " & strTable & " WHERE " & strWhere
+                    DorlaVex.C_Data.ExecuteSQL(sql)
                 Else
                     For i As Integer = 0 To gvIZ.RowCount - 1      'alle DS der Grid-View selektieren
                         ' Group rows have negative handles and are skipped.
