@@ -314,6 +314,8 @@ Partial Public Class F_IZ_Ribb
         ' The menu item tag holds the template path; the template is loaded as a macro workbook.
         Dim templatePath As String = CStr(e.Item.Tag)
         Dim workbook As New DevExpress.Spreadsheet.Workbook()
+        Dim file As String = ""
+        Try
         workbook.LoadDocument(templatePath, DevExpress.Spreadsheet.DocumentFormat.Xlsm)
         Dim worksheet As DevExpress.Spreadsheet.Worksheet = workbook.Worksheets(0)
         ' Row 1 takes the captions, so grid row j goes to sheet row j + 2, e.g. row 0, column 0 ->
@@ -342,10 +344,16 @@ Partial Public Class F_IZ_Ribb
         ' The file is named after the template, so a later export of the same template overwrites
         ' it. WindowsTempPath must end with a directory separator because it is concatenated
         ' directly.
-        Dim file As String = C_SharedData.WindowsTempPath &
+        file = C_SharedData.WindowsTempPath &
                              IO.Path.GetFileNameWithoutExtension(templatePath) & ".xlsm"
         workbook.SaveDocument(file, DevExpress.Spreadsheet.DocumentFormat.Xlsm)
-        workbook.Dispose()
+        Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, CStr(IIf(Threading.Thread.CurrentThread.CurrentUICulture.ToString().Contains("de"), "Fehlermeldung", "Error message")), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        Finally
+            workbook.Dispose()
+        End Try
         Cursor.Current = Cursors.Default
         Try
             C_PrintXtra.OpenFile(file)
