@@ -173,7 +173,8 @@ Partial Public Class F_IZ_Ribb
             ElseIf TypIZ = "AUFTRAG_HDS" Then
                 konfig = Split(C_Data.Table("SELECT CONFIG_HOLZ FROM AUFTRAG_KOPF WHERE ID = " & UpdFieldValue).Rows(0).Item(0).ToString, "|")
             Else
-                konfig = Split(C_Data.Table("SELECT CONFIG_HOLZ FROM RECH_KOPF WHERE ID = " & UpdFieldValue).Rows(0).Item(0).ToString, "|")
+                Dim tKopf As DataTable = C_Data.Table("SELECT CONFIG_HOLZ FROM RECH_KOPF WHERE ID = " & UpdFieldValue)
+                konfig = Split(If(tKopf.Rows.Count > 0, tKopf.Rows(0).Item(0).ToString, ""), "|")
             End If
             If UBound(konfig) >= 2 Then
                 gvIZ2.Tag = konfig(0)
