@@ -218,7 +218,7 @@ Partial Public Class F_IZ_Ribb
                     strFrom = GetFrom(TypGen(TypIZ), SelFieldID, strFrom)
 
                     ' RECH_WAREN an passende Lieferschein Zeile anbinden
-                    strFrom = strFrom & " LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue
+                    If Not strFrom.Contains(" LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue) Then strFrom = strFrom & " LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue
 
                     ' Den Rest übernehmen wir von der UMS_LFS Bindung
                     strWhere = strWhere & If(strWhere = "", "", " AND ") & " LIEFERSCHEIN_WAREN.ID IS NOT NULL AND LIEFERSCHEIN_WAREN.ID_RECH_WAREN IS NULL" &
@@ -552,9 +552,10 @@ Partial Public Class F_IZ_Ribb
 
                     strWhere = strWhere & If(strWhere = "", "", " AND ") & "HAB.ID NOT IN " &
                             "(SELECT RECH_HOLZ_HAB.ID_HAB" &
-                            " FROM RECH_KOPF MAIN" &
+                            " FROM ANGEBOT_KOPF MAIN" &
                             " INNER JOIN RECH_KOPF ON RECH_KOPF.ID_T_KAT_ADRESS = MAIN.ID_T_KAT_ADRESS AND RECH_KOPF.DATUM_STORNO IS NULL" &
-                            " INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID )"
+                            " INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID" &
+                            " WHERE MAIN.ID =0" & UpdFieldValue & " )"
 
                     ' The leading 0 leaves a numeric id unchanged: 0 and 42 give 042, read as 42.
                     ' This term hides HAB lines already on this offer.
