@@ -255,14 +255,14 @@ Partial Public Class F_IZ_Ribb
             ' Items before the clicked one are checked and items after it unchecked; the clicked
             ' item keeps its own toggle. E.g. clicking item 3 checks 1 and 2 and unchecks 4
             ' onward.
-            If I + 1 <> e.Item.Tag Then CType(bsiZwischenSumme.ItemLinks.Item(I).Item, BarCheckItem).Checked = I + 1 < e.Item.Tag
+            If bsiZwischenSumme.ItemLinks.Item(I).Item IsNot e.Item Then CType(bsiZwischenSumme.ItemLinks.Item(I).Item, BarCheckItem).Checked = CInt(bsiZwischenSumme.ItemLinks.Item(I).Item.Tag) < CInt(e.Item.Tag)
         Next
 
         bsiZwischenSumme.Tag = ""
         Dim Spalte As String = ""
         For I As Integer = 0 To bsiZwischenSumme.ItemLinks.Count - 1
             If CType(bsiZwischenSumme.ItemLinks.Item(I).Item, BarCheckItem).Checked Then
-                Spalte = gvIZ2.Columns(I).Caption
+                Spalte = CType(bsiZwischenSumme.ItemLinks.Item(I).Item, BarCheckItem).Caption
                 bsiZwischenSumme.Tag = CType(bsiZwischenSumme.ItemLinks.Item(I).Item, BarCheckItem).Tag
             End If
         Next
