@@ -276,13 +276,13 @@ Partial Public Class F_IZ_Ribb
 
                         If Not RowsAddValid() Then
                             Call C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-                            Return IZ_SEL_ID
+                            Return 0
                         End If
                     Case "BM_HDS"
                         If Not RowsAddValid_BM_HDS() Then
 
                             Call C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-                            Return IZ_SEL_ID
+                            Return 0
                         End If
 
                 End Select
