@@ -55,21 +55,22 @@ Partial Public Class F_IZ_Ribb
         Dim strValue As String = ""
         Dim IO_Box = New CalneRio.F_InputBox
 
-        ' Repeats until the input is numeric and below the current quantity, since a split must
-        ' leave something behind.
+        ' Repeats until the input is numeric, above zero and below the current quantity, since a
+        ' split must leave something behind.
         Do
             If IO_Box.Run(ColString("1140"), CalbeTra.c_format.to_string(bdMenge, "0.00") & " " & strME, strValue, "") Then
-                If strValue = "" Then Exit Sub
+                If strValue = "" Then IO_Box.Dispose() : Exit Sub
                 If Not IsNumeric(strValue) Then
                     LanviVo.C_MssgBox.Meldung("FE-GL-02", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                 Else
-                    If CDbl(strValue) >= bdMenge Then
+                    If CDbl(strValue) >= bdMenge OrElse CDbl(strValue) <= 0 Then
                         LanviVo.C_MssgBox.Meldung("FE-GL-99", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                     Else
                         Exit Do
                     End If
                 End If
             Else
+                IO_Box.Dispose()
                 Exit Sub
             End If
         Loop
@@ -80,7 +81,7 @@ Partial Public Class F_IZ_Ribb
         If intSTK > 1 Then
             Do
                 If IO_Box.Run(ColString("1140"), intSTK & " " & ColString("573"), strValueSTK, "") Then
-                    If strValueSTK = "" Then Exit Sub
+                    If strValueSTK = "" Then IO_Box.Dispose() : Exit Sub
                     If Not IsNumeric(strValueSTK) Then
                         LanviVo.C_MssgBox.Meldung("FE-GL-02", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                     Else
@@ -98,6 +99,7 @@ Partial Public Class F_IZ_Ribb
                         End Select
                     End If
                 Else
+                    IO_Box.Dispose()
                     Exit Sub
                 End If
             Loop
