@@ -120,15 +120,15 @@ Partial Public Class F_Imp_Kopf_JALVEVIA
     Private Sub riText_KeyPress(sender As Object, e As KeyPressEventArgs) Handles riText.KeyPress
         If gvMain.GetFocusedRowCellValue("FELD_XML") = "Fixtext" Then
             With CType(sender, DevExpress.XtraEditors.TextEdit)
-                ' For Fixtext, typed keys are swallowed once the text reaches 50 characters.
-                If Len(.EditValue.ToString) >= 50 Then
+                ' For Fixtext, typed characters are swallowed once the text reaches 50 characters.
+                If Len(.EditValue.ToString) >= 50 AndAlso Not Char.IsControl(e.KeyChar) Then
                     e.Handled = True
                 End If
             End With
         ElseIf gvMain.GetFocusedRowCellValue("FELD_XML") = "Textbaustein" Then
             With CType(sender, DevExpress.XtraEditors.TextEdit)
                 ' For Textbaustein, the limit is 300, the same as for inserted modules.
-                If Len(.EditValue.ToString) >= 300 Then
+                If Len(.EditValue.ToString) >= 300 AndAlso Not Char.IsControl(e.KeyChar) Then
                     e.Handled = True
                 End If
             End With
