@@ -20,6 +20,13 @@ Partial Public Class F_Imp_Zuord_NG_mobile
         gvNA.CloseEditor()
         gvKALAMITAET.CloseEditor()
         gvRINDE.CloseEditor()
+        gvHS.UpdateCurrentRow()
+        gvHA.UpdateCurrentRow()
+        gvGKL.UpdateCurrentRow()
+        gvSTKL.UpdateCurrentRow()
+        gvNA.UpdateCurrentRow()
+        gvKALAMITAET.UpdateCurrentRow()
+        gvRINDE.UpdateCurrentRow()
 
         ' Erst prüfen ob alle Felder auch gefüllt sind!
         For i = 0 To gvHS.RowCount - 1
