@@ -26,8 +26,11 @@ Partial Public Class F_Import_JALVEVIA
         FA.InitCustomActionMenu()
 
         fs = New FileStream(FileName, FileMode.Open, FileAccess.Read)
-        mELDATXML.ReadXml(fs)
-        fs.Close()
+        Try
+            mELDATXML.ReadXml(fs)
+        Finally
+            fs.Close()
+        End Try
 
         ' This value from the KA table selects the default models for both the list and header
         ' mapping menus below.
