@@ -103,6 +103,7 @@ Partial Public Class F_Import_JALVEVIA
         Dim HabKopfJoin As String = ""
         Dim HabKopfWhere As String = ""
         C_Selection.MainFromWhere("HAB", HabKopfJoin, HabKopfWhere, ID_ACL)
+        Dim ArrDelKopf As New ArrayList
         Success = False
         ' This pass links each checked entry to a list. Entries that already have a list ID keep
         ' it, and Success stays False when no entry is checked.
@@ -137,7 +138,7 @@ Partial Public Class F_Import_JALVEVIA
                                                    " (SELECT HAB_KOPF.ID FROM " & HabKopfJoin & " WHERE " & HabKopfWhere & ")" &
                                                    " GROUP BY HAB_KOPF.ID")
 
-                If Tb.Rows.Count = 0 Then
+                If Tb.Rows.Count = 0 OrElse ArrDelKopf.Contains(Tb.Rows(0).Item("ID")) Then
                     .SetRowCellValue(.GetRowHandle(Mrow), "ID_HAB_KOPF", System.DBNull.Value)
                     Success = True
                 ElseIf Tb.Rows(0).Item("ISRECH") > 0 Then
@@ -160,9 +161,9 @@ Wollen Sie alle Datensätze mit den Daten der Liste " & HabName & " aktualisiere
 Bei <Nein> werden nur neu erfasste Datensätze aus der Liste " & HabName & " hinzugefügt.
 Mit <Abbrechen> wird die Liste übersprungen.$", ucMssgBoxTyp.Ja_Nein_Abbrechen, "", "")
                     Case MsgBoxResult.Yes
-                        ' The existing list is deleted and its ID cleared, so the import loop
-                        ' creates it again. A failed delete ends the import.
-                        If Not c_hab.Delete(Tb.Rows(0).Item("ID"), False, "") Then Exit Sub
+                        ' The existing list is deleted after all lists are confirmed and its ID
+                        ' cleared, so the import loop creates it again. A failed delete ends the import.
+                        ArrDelKopf.Add(Tb.Rows(0).Item("ID"))
                         .SetRowCellValue(.GetRowHandle(Mrow), "ID_HAB_KOPF", System.DBNull.Value)
                         Success = True
                     Case MsgBoxResult.No
@@ -174,6 +175,9 @@ Mit <Abbrechen> wird die Liste übersprungen.$", ucMssgBoxTyp.Ja_Nein_Abbrechen,
                 End If
                 Tb = Nothing
             End With
+        Next
+        For i As Integer = 0 To ArrDelKopf.Count - 1
+            If Not c_hab.Delete(ArrDelKopf(i), False, "") Then Exit Sub
         Next
         If Success Then
             SplashScreenManager.ShowForm(Me, GetType(WaitForm), True, True, False)
@@ -204,7 +208,7 @@ Mit <Abbrechen> wird die Liste übersprungen.$", ucMssgBoxTyp.Ja_Nein_Abbrechen,
                     Dim LOSNR = .GetRowCellValue(.GetRowHandle(Mrow), "LOS").ToString
                     ' If no lot number is given, the next numeric one is used. With lots "1", "2"
                     ' and "3" it is "4", and a list with no numeric lots gets "1".
-                    If LOSNR = "" AndAlso IdLos = 0 Then LOSNR = C_Data.Table("SELECT ISNULL(MAX(LOSNR),0)+1 from HAB_LOS_KOPF where ISNUMERIC(LOSNR)=1 AND ID_HAB_KOPF = " & Idkopf).Rows(0).Item(0).ToString
+                    If LOSNR = "" AndAlso IdLos = 0 Then LOSNR = C_Data.Table("SELECT ISNULL(MAX(TRY_CONVERT(BIGINT, LOSNR)),0)+1 from HAB_LOS_KOPF where ISNUMERIC(LOSNR)=1 AND ID_HAB_KOPF = " & Idkopf).Rows(0).Item(0).ToString
                     ' Lots are matched by number within the list, and a missing lot is created.
                     If IdLos = 0 AndAlso LOSNR <> "" Then
                         Dim Dr As DataTable = C_Data.Table("SELECT ID FROM HAB_LOS_KOPF WHERE ID_HAB_KOPF = " & Idkopf & " AND LOSNR = '" & Replace(LOSNR, "'", "''") & "'")
