@@ -179,12 +179,12 @@ Partial Public Class F_Import_MobileForst_NG
                 End If
             Next
 
+            C_Data.Commit()
+
             WaitFormDialog.CloseForm()
             C_MssgBox.Meldung("IN-GL-23", ucMssgBoxTyp.Information, "", "")
 
             bolImport = True
-
-            C_Data.Commit()
 
         Catch ex As Exception
             C_Data.Rollback()
