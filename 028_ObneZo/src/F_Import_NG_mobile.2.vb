@@ -18,9 +18,9 @@ Partial Public Class F_Import_NG_mobile
         C_Loc.LoadFormStrings(Me, True)
         ' Kontextmenuaktionen aufbauen
         Call New C_FormAction(Me).InitCustomActionMenu()
-        Dim myFileStream As New FileStream(FileName, FileMode.Open, FileAccess.Read)
-        dsMobileNgXML.ReadXml(myFileStream)
-        myFileStream.Close()
+        Using myFileStream As New FileStream(FileName, FileMode.Open, FileAccess.Read)
+            dsMobileNgXML.ReadXml(myFileStream)
+        End Using
 
         Dim intImportNG As Integer = 0
         ' The first column of the first row holds the default detail model; with no rows, 0 is
