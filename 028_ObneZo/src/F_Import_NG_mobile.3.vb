@@ -48,6 +48,7 @@ Partial Public Class F_Import_NG_mobile
 
                 If dsMobileNgXML.Tables.Contains("Holz") Then
                     For j = 0 To dsMobileNgXML.Tables("Holz").Rows.Count - 1
+                        If dsMobileNgXML.Tables("Holz").Rows(j)("Liste_Id").ToString <> ImpId Then Continue For
                         If dsMobileNgXML.Tables("Holz").Columns.Contains("STUECK") Then
                             If dsMobileNgXML.Tables("Holz").Rows(j)("STUECK").ToString <> "" Then
                                 ' A total stays DBNull until the first non-empty value, so a
