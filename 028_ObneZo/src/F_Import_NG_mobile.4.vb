@@ -192,14 +192,17 @@ vonhier:
             End If
 
             If iHab_Kopf_ID <> 0 Then
-                ' bolImportOk is overwritten on every row, so the follow-up checks depend on the
-                ' last run. A header whose own run failed is not collected.
-                bolImportOk = impNgMobile.Run(dsMobileNgXML, iHab_Kopf_ID, IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), imp,
+                ' bolImportOk stays False once any row's run fails, so the follow-up checks need
+                ' every run to succeed. A header whose own run failed is not collected.
+                Dim bolRunOk As Boolean = impNgMobile.Run(dsMobileNgXML, iHab_Kopf_ID, IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), imp,
                     gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "SPECIALIMPORT") <> 0, FileName)
+                If Not bolRunOk Then
+                    bolImportOk = False
+                End If
 
                 ' Several rows may target the same list, and Contains keeps each header ID once so
                 ' its checks and archive run once.
-                If bolImportOk AndAlso Not arrIDHAB_KOPF_IMPORTED.Contains(iHab_Kopf_ID) Then
+                If bolRunOk AndAlso Not arrIDHAB_KOPF_IMPORTED.Contains(iHab_Kopf_ID) Then
                     arrIDHAB_KOPF_IMPORTED.Add(iHab_Kopf_ID)
                 End If
             End If
