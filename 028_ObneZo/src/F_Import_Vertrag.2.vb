@@ -102,12 +102,12 @@ Partial Public Class F_Import_Vertrag
 
 
                 ' DATUM_LIEFER_VON
-                If .Columns.Contains("DATUM_LIEFER_VON") Then
+                If .Columns.Contains("DATUM_LIEFER_VON") AndAlso .Rows(i)("DATUM_LIEFER_VON").ToString <> "" Then
                     row("DATUM_LIEFER_VON") = .Rows(i)("DATUM_LIEFER_VON").ToString
                 End If
 
                 ' DATUM_LIEFER_BIS
-                If .Columns.Contains("DATUM_LIEFER_BIS") Then
+                If .Columns.Contains("DATUM_LIEFER_BIS") AndAlso .Rows(i)("DATUM_LIEFER_BIS").ToString <> "" Then
                     row("DATUM_LIEFER_BIS") = .Rows(i)("DATUM_LIEFER_BIS").ToString
                 End If
 
