@@ -53,6 +53,7 @@ Partial Public Class F_Import_Vertrag
             Exit Sub
         End If
         Dim ret As Boolean = True
+        Dim anyImported As Boolean = False
         For i As Integer = 0 To gvImpFile.RowCount - 1
             If Not gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "CHK") Then Continue For
             ' Stops at the first checked row whose number already exists and opens that cell for
@@ -88,11 +89,12 @@ Partial Public Class F_Import_Vertrag
             SplashScreenManager.ShowForm(Me, GetType(ValvaLia.WaitForm), True, True, False)
             SplashScreenManager.Default.SetWaitFormCaption("Import ...")
             ret = Cl_Import_Vertrag.Run(idKopfv, gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ID"),
-                     IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), FileName)
+                     IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), FileName) AndAlso ret
+            anyImported = True
             SplashScreenManager.CloseForm(False)
         Next
-        ' ret holds only the result of the last checked row. If no row is checked, it stays True.
-        If ret Then
+        ' ret is True only if every checked row succeeded. anyImported is False if no row is checked.
+        If ret AndAlso anyImported Then
             bolChange = True
             ' Daten importiert
             C_MssgBox.Meldung("In-GL-23", LanviVo.ucMssgBoxTyp.OK, "", "")
@@ -184,9 +186,10 @@ Partial Public Class F_Import_Vertrag
     Private Sub gvImpFile_CustomRowCellEdit(sender As Object, e As CustomRowCellEditEventArgs) Handles gvImpFile.CustomRowCellEdit
         If gvImpFile.OptionsBehavior.Editable _
            AndAlso e.RowHandle >= 0 _
-           AndAlso e.Column.FieldName = "ID_ADR_KU" Then
-            ' Requires ID_T_KAT_ADRESS to be set and to exist in T_KAT_ADRESS. Otherwise the
-            ' conversion or Rows(0) throws.
+           AndAlso e.Column.FieldName = "ID_ADR_KU" _
+           AndAlso gvImpFile.GetRowCellValue(e.RowHandle, "ID_T_KAT_ADRESS").ToString <> "" Then
+            ' Runs only when ID_T_KAT_ADRESS is set. It must exist in T_KAT_ADRESS, otherwise
+            ' Rows(0) throws.
             Dim table = CStr(C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = " & CLng(gvImpFile.GetRowCellValue(e.RowHandle, "ID_T_KAT_ADRESS")).ToString).Rows(0).Item(0))
             Dim strFrom As String = ""
             Dim strWhere As String = ""
