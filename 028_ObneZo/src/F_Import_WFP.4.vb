@@ -55,6 +55,10 @@ Partial Public Class F_Import_WFP
             If gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "CHK") Then
                 Dim strZiel As String = gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ZIEL").ToString
                 If strNewName <> "" Then strZiel = strNewName
+                If gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ID_HAB_KOPF").ToString = "" AndAlso Len(strZiel) > 50 Then
+                    C_MssgBox.Meldung("FE-GL-35{" & gvImpFile.Columns("ZIEL").Caption & ": " & strZiel & " max.50 Zeichen}$", ucMssgBoxTyp.Severe, "", "")
+                    Return
+                End If
                 Select Case cl_Imp.CheckFeld_Wfp2(strZiel, "", False)
                     Case -1
                         Exit Sub
@@ -141,11 +145,13 @@ Partial Public Class F_Import_WFP
                                         If cTblH_KOPF_Holz.Rows(0)("ISRECH") > 0 Then
                                             Dim x As MsgBoxResult = C_MssgBox.Meldung("SI-IE-02{" & cTblH_KOPF_Holz.Rows(0)("NAME").ToString & "}{" & strZiel & "}", ucMssgBoxTyp.YesNo, "", "")
                                             If x <> MsgBoxResult.Yes Then Exit Sub
+                                            gvImpFile.SetRowCellValue(gvImpFile.GetRowHandle(i), "ID_HAB_KOPF", cTblH_KOPF_Holz.Rows(0)("ID"))
                                         Else
                                             Select Case C_MssgBox.Meldung("SI-IE-01{" & DorlaVex.C_Data.Table("Select NAME From HAB_KOPF WHERE ID = " & cTblH_KOPF_Holz.Rows(0)("ID")).Rows(0)(0).ToString & "}{" & strZiel & "}", ucMssgBoxTyp.YesNoCancel, "", "")
                                                 Case MsgBoxResult.Yes
                                                     If Not c_hab.Delete(cTblH_KOPF_Holz.Rows(0)("ID"), False, "") Then Exit Sub
                                                 Case MsgBoxResult.No
+                                                    gvImpFile.SetRowCellValue(gvImpFile.GetRowHandle(i), "ID_HAB_KOPF", cTblH_KOPF_Holz.Rows(0)("ID"))
                                                 Case Else
                                                     Exit Sub
                                             End Select
@@ -166,7 +172,7 @@ Partial Public Class F_Import_WFP
                                     Dim x As MsgBoxResult = C_MssgBox.Meldung("SI-IE-02{" & cTblH_KOPF_Holz.Rows(0)("NAME").ToString & "}{" & strZiel & "}", ucMssgBoxTyp.YesNo, "", "")
                                     If x <> MsgBoxResult.Yes Then Exit Sub
                                 Else
-                                    Select Case C_MssgBox.Meldung("SI-IE-01{" & If(strNewName = "", gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "LISTE"), strNewName) & "}{" & cTblH_KOPF_Holz.Rows(0)("NAME").ToString & "}", ucMssgBoxTyp.YesNoCancel, "", "")
+                                    Select Case C_MssgBox.Meldung("SI-IE-01{" & cTblH_KOPF_Holz.Rows(0)("NAME").ToString & "}{" & If(strNewName = "", gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "LISTE"), strNewName) & "}", ucMssgBoxTyp.YesNoCancel, "", "")
                                         Case MsgBoxResult.Yes
                                             If Not c_hab.Delete(cTblH_KOPF_Holz.Rows(0)("ID"), False, "") Then Exit Sub
                                         Case MsgBoxResult.No
@@ -192,6 +198,7 @@ Partial Public Class F_Import_WFP
             If gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "CHK") Then
                 If gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ID_HAB_KOPF").ToString = "" Then
                     Dim strZiel As String = gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ZIEL").ToString
+                    If strNewName <> "" Then strZiel = strNewName
                     ' If several headers share the name, TOP 1 picks one of them.
                     Dim cTblH_KOPF As DataTable = DorlaVex.C_Data.Table("Select TOP 1 HAB_KOPF.ID From HAB_KOPF WHERE NAME = '" & Replace(strZiel, "'", "''") & "'" & IIf(bolListVerwenden, " AND ID_ACL =" & LanviVo.C_SharedData.ID_ACL, ""))
                     If cTblH_KOPF.Rows.Count = 0 Then
@@ -214,9 +221,9 @@ Partial Public Class F_Import_WFP
                 ' The wait form is shown and closed around each list's import.
                 SplashScreenManager.ShowForm(Me, GetType(ValvaLia.WaitForm), True, True, False)
                 SplashScreenManager.Default.SetWaitFormCaption("Import ...")
-                ' blnRetrn is overwritten for every row, so only the last run's result decides the
-                ' message and the file move below.
-                blnRetrn = Cl_Import_WFP.Run(cl_Imp, IdHab, IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), FileName)
+                ' blnRetrn stays False once any run fails, so the message and the file move below
+                ' only follow when every run succeeded.
+                blnRetrn = Cl_Import_WFP.Run(cl_Imp, IdHab, IIf(IsNumeric(bsiModelle.Name), bsiModelle.Name, 0), FileName) AndAlso blnRetrn
 
                 If blnRetrn Then
                     ' Each list is kept only once, so SetVertragArray runs once per list even when
