@@ -83,8 +83,8 @@ Public Class F_KleinKunde_Auswahl
         If IdKleinKundeVermByRef = 0 Then
             IdKleinKunde = 0
         Else
-            ' This is the only place IdKleinKunde is set, so a later copy to KLEINKUNDE passes the
-            ' ID that matched at load time, not one matching the edited values.
+            ' This is the only place IdKleinKunde is set. A later copy to KLEINKUNDE always adds a
+            ' new row and does not write to this ID.
             IdKleinKunde = Find_KK()
         End If
         '
@@ -159,11 +159,11 @@ Public Class F_KleinKunde_Auswahl
             ' Writes only when no KLEINKUNDE row has exactly these values, so a duplicate is
             ' skipped without a message.
             If Find_KK() = 0 Then
-                Call LanviVo.C_Layout.ExecuteFormatSQL("KLEINKUNDE", "ID", IdKleinKunde, {
-                {IIf(IdKleinKunde = 0, "ID_ACL", ""), C_SharedData.ID_ACL},
-                {IIf(IdKleinKunde = 0, "ID_USERS", ""), C_SharedData.ID_User},
+                Call LanviVo.C_Layout.ExecuteFormatSQL("KLEINKUNDE", "ID", 0, {
+                {"ID_ACL", C_SharedData.ID_ACL},
+                {"ID_USERS", C_SharedData.ID_User},
                 {"ID_USERS_ANDERUNG", C_SharedData.ID_User},
-                {IIf(IdKleinKunde = 0, "DATUM", ""), "GETDATE()"},
+                {"DATUM", "GETDATE()"},
                 {"DATUM_ANDERUNG", "GETDATE()"},
                 {"ANREDE", ucKK.uctAnrede},
                 {"VORNAME", ucKK.uctVorName},
