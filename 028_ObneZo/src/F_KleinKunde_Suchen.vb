@@ -176,6 +176,7 @@ Public Class F_KleinKunde_Suchen
     End Sub
 
     Private Sub bbiAuswahl_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAuswahl.ItemClick
+        If gvdata.FocusedRowHandle < 0 Then Exit Sub
         IdAdrKK = gvdata.GetFocusedRowCellValue("ID")
         bolAuswahl = True
         Me.Close()
