@@ -239,7 +239,8 @@ Partial Public Class F_Lager
                                                 & " WHERE ISNULL(F.ID_T_LAGER,0) = ISNULL(MAIN.ID_T_LAGER,0)" _
                                                 & " AND LAGERBUCHUNG.ID_LAGERBUCHUNG_KOPF = MAIN.ID_LAGERBUCHUNG_KOPF" _
                                                 & " AND ISNULL(LAGERBUCHUNG.ID_LAGERINVENTUR_KOPF,0) = MAIN.ID_LAGERINVENTUR_KOPF" _
-                                                & " AND LAGERBUCHUNG.ID_T_WARENKATALOG_ZUGANG IS NOT NULL") & " QUALITAT,ISNULL(MAIN.LAGER,'" & ColString.Item("4030") & "') LAGER,LAGERBUCHUNG_KOPF.DATUM_BUCHUNG" _
+                                                & " AND LAGERBUCHUNG.ID_T_LAGER = " & Me.IdT_Lager _
+                                                & " AND LAGERBUCHUNG.ID_T_WARENKATALOG_ZUGANG IS NOT NULL") & " QUALITAT,ISNULL(MAIN.LAGER,'" & ColString.Item("4030").Replace("'", "''") & "') LAGER,LAGERBUCHUNG_KOPF.DATUM_BUCHUNG" _
                             & strSelect _
                             & " FROM (SELECT LAGERBUCHUNG.ID_LAGERBUCHUNG_KOPF,ISNULL(LAGERBUCHUNG.ID_LAGERINVENTUR_KOPF,0) ID_LAGERINVENTUR_KOPF,SUM(LAGERBUCHUNG.MENGE_ZUGANG) MENGE,MAX(T_ME.KURZ) ME,L.KURZ LAGER,F.ID_T_LAGER,SUM(ROUND(LAGERBUCHUNG.MENGE_ZUGANG*LAGERBUCHUNG.PREIS_EINH_ZUGANG,2)) PREIS" _
                             & String.Format(strPerc, "LAGERBUCHUNG.ID_T_WARENKATALOG_ZUGANG", "LAGERBUCHUNG.MENGE_ZUGANG") _
@@ -467,6 +468,7 @@ Partial Public Class F_Lager
                                                 & " WHERE ISNULL(LAGERBUCHUNG.ID_LAGERINVENTUR_KOPF,0) = MAIN.ID_LAGERINVENTUR_KOPF" _
                                                 & " AND LAGERBUCHUNG.ID_T_WARENKATALOG_ABGANG IS NOT NULL" _
                                                 & " AND LAGERBUCHUNG.ID_LAGERBUCHUNG_KOPF = MAIN.ID_LAGERBUCHUNG_KOPF" _
+                                                & " AND LAGERBUCHUNG.ID_T_LAGER = " & Me.IdT_Lager _
                                                 & " AND F.ID_T_LAGER = MAIN.ID_T_LAGER") & " QUALITAT,MAIN.LAGER,MAIN.ID_T_LAGER,LAGERBUCHUNG_KOPF.DATUM_BUCHUNG" _
                             & strSelect _
                             & " FROM (SELECT LAGERBUCHUNG.ID_LAGERBUCHUNG_KOPF,ISNULL(LAGERBUCHUNG.ID_LAGERINVENTUR_KOPF,0) ID_LAGERINVENTUR_KOPF, SUM(LAGERBUCHUNG.MENGE_ABGANG) MENGE,MAX(T_ME.KURZ) ME,MAX(L.KURZ) LAGER,F.ID_T_LAGER,SUM(ROUND(LAGERBUCHUNG.MENGE_ABGANG*LAGERBUCHUNG.PREIS_EINH_ABGANG,2)) PREIS" _
