@@ -172,6 +172,7 @@ Partial Public Class F_Lager
                     Dim M1 As Decimal = 0 'Inventur (letzte Inv)
                     Dim M2 As Decimal = 0 'Inventur (aktueller Stand)
                     Dim IDInvBu As Integer = 0
+                    Dim InvBuUnveraendert As Boolean = False
 
                     ' A blank count is treated as 0.
                     If DT_IV_Row("MENGE").ToString <> "" Then M2 = DT_IV_Row("MENGE")
@@ -203,6 +204,7 @@ Partial Public Class F_Lager
                             ' An unchanged quantity makes M1 equal M2, so the line is not
                             ' rewritten and no new correction is posted.
                             M1 = M2
+                            InvBuUnveraendert = True
 
 
                             Exit For
@@ -216,9 +218,9 @@ Partial Public Class F_Lager
                     End If
 
 
-                    ' Writes the count line when it is new or when the counted quantity differs
-                    ' from the expected one. A price of 0 is stored as NULL.
-                    If IDInvBu = 0 OrElse Not M2 = M1 Then
+                    ' Writes the count line when it is new or when its counted quantity was
+                    ' changed. A price of 0 is stored as NULL.
+                    If IDInvBu = 0 OrElse Not InvBuUnveraendert Then
 
                         C_Layout.ExecuteFormatSQL("LAGERINVENTURBUCHUNG", "ID", IDInvBu, {{IIf(IDInvBu = 0, "ID_LAGERINVENTUR_KOPF", ""), IdLAGINV},
                                                                                                                 {IIf(IDInvBu = 0, "ID_USERS", ""), C_SharedData.ID_User},
@@ -241,7 +243,11 @@ Partial Public Class F_Lager
 
                     ' The counted quantity is passed first. Counted 12 against expected 10 gives a
                     ' receipt of 2 here and an issue of 2 from the inventory-difference store.
-                    SaveLAGERBUCHUNG(DTLagBu, M2, M1, ID_W_KAT, IdLAGINV, Preis)
+                    ' When a changed count now equals the expected quantity, the old correction
+                    ' bookings are left unclaimed so they are deleted below.
+                    If InvBuUnveraendert OrElse Not M2 = M1 Then
+                        SaveLAGERBUCHUNG(DTLagBu, M2, M1, ID_W_KAT, IdLAGINV, Preis)
+                    End If
 
                 End If
             Next
