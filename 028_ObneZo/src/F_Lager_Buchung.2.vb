@@ -51,11 +51,11 @@ Partial Public Class F_Lager_Buchung
         ' Otherwise it is locked.
         ucnMenge2.ValueLock = dt.Rows(0).Item("AAA").ToString = "0"
         dt = Nothing
+        ' Built from captions loaded by LoadFormStrings, so this must run after it.
+        ucnMenge2.ValueCaption = ucnMenge1.ValueCaption & " " & uchQuelllager.ValueCaption
         'Grid
         Call RefreshGrid(0)
         Call C_Position.LoadFormDX(Me, {gcLager})
-        ' Built from captions loaded by LoadFormStrings, so this must run after it.
-        ucnMenge2.ValueCaption = ucnMenge1.ValueCaption & " " & uchQuelllager.ValueCaption
 
         ' IdT_Lager = 0 means bookings without a source store. The actions and all source-store
         ' fields are hidden, and store selection is offered instead.
