@@ -82,6 +82,7 @@ UPDATE LAGER_HAB SET ID_LAGERBUCHUNG = LAGERBUCHUNG.ID FROM LAGER_HAB LEFT JOIN 
             EnableButtons(True)
             bolChange = True
         End If
+        F.Dispose()
 
     End Sub
 End Class
