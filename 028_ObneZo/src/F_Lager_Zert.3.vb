@@ -264,13 +264,13 @@ Partial Public Class F_Lager_Zert
 
     Private Sub uchZert_ValuePressCtrl() Handles uchZert.ValuePressCtrl
         Dim retID As String = ""
-        ' Only addresses with at least one allowed certificate are offered. Numeric address
-        ' numbers sort by value, so "9" comes before "10". Non-numeric numbers get NULL in the
+        ' Only addresses with at least one allowed certificate are offered. Whole-number address
+        ' numbers sort by value, so "9" comes before "10". All other numbers get NULL in the
         ' sort key and are not ordered among themselves.
         Dim sql As String =
             " SELECT ADR.ID, ADR.NUMMER, ADR.KURZBEZEICHNUNG FROM ADR " &
             "WHERE ADR.ID IN (SELECT ID_ADR FROM ADR_ZERT WHERE UNZULASSIG = 0) " &
-            "ORDER BY CASE WHEN ISNUMERIC(ADR.NUMMER)=1 THEN CAST(ADR.NUMMER as bigint) ELSE NULL END"
+            "ORDER BY CASE WHEN ISNUMERIC(ADR.NUMMER + '.0e0')=1 THEN CAST(ADR.NUMMER as bigint) ELSE NULL END"
         If C_Position.GridHelp(Me, " ", retID, sql) Then
             Select Case Me.tbl
                 Case "INVENTUR"
