@@ -106,13 +106,19 @@ Public Class F_Login
 
         If (bolFirstLogin = True AndAlso arguments.Length = 2 AndAlso arguments(1).Contains(",")) Then
             Dim value As String = arguments(1).ToString
-            C_SharedData.ID_ACL = CInt(value.Substring(0, value.IndexOf(",")))
-            C_SharedData.ID_User = CInt(value.Substring(value.IndexOf(",") + 1))
-            bolRun = C_Login.AfterLoginUser(True, False)          ''-----
+            Dim intArgACL As Integer
+            Dim intArgUser As Integer
+            If Integer.TryParse(value.Substring(0, value.IndexOf(",")), intArgACL) _
+            AndAlso Integer.TryParse(value.Substring(value.IndexOf(",") + 1), intArgUser) _
+            AndAlso IsWindowsUserID(intArgUser) Then
+                C_SharedData.ID_ACL = intArgACL
+                C_SharedData.ID_User = intArgUser
+                bolRun = C_Login.AfterLoginUser(True, False)          ''-----
 
-            If bolRun = False Then
-                C_SharedData.ID_ACL = 0
-                C_SharedData.ID_User = 0
+                If bolRun = False Then
+                    C_SharedData.ID_ACL = 0
+                    C_SharedData.ID_User = 0
+                End If
             End If
 
         End If
@@ -128,6 +134,12 @@ Public Class F_Login
     '-----------------
     '------------only Run Sub from F_Splash
     '-----------------
+
+    Private Function IsWindowsUserID(ByVal pID_User As Integer) As Boolean
+        If UserInWindows = "" Then Return False
+        Dim dtUser As DataTable = C_Data.Table("SELECT KURZ FROM USERS WHERE ID = @ID", {C_Data.ParBindInt32("@ID", pID_User)})
+        Return dtUser.Rows.Count <> 0 AndAlso dtUser.Rows(0).Item("KURZ").ToString = UserInWindows
+    End Function
 
     Public Sub New()
         InitializeComponent()
@@ -330,7 +342,7 @@ Public Class F_Login
     Private Sub F_Login_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If ActiveControl Is Nothing = False Then
             If ActiveControl.Name = txtPassword.Name Then
-                If uchUserName.ValueID <> "" Then
+                If uchUserName.ValueID <> "" AndAlso UserInWindows <> "" AndAlso uchUserName.Value = UserInWindows Then
                     If e.KeyCode = (Keys.D And CInt(e.Control) And CInt(e.Shift) And CInt(e.Alt)) Then
                         If C_MssgBox.ucMssgBox(C_Loc.MeldungText("SI-LI-01{" & uchUserName.Value & "}"), ucMssgBoxTyp.YesNo, "", "") = vbYes Then
                             C_Data.ExecuteSQL("UPDATE USERS SET PASSWORD = NULL WHERE ID = " & CLng(Val(uchUserName.ValueID)))
