@@ -34,7 +34,11 @@ Public Class F_LoginPassword
         End If
         tab = Nothing
 
+        Dim Hold As Integer = C_SharedData.ID_User ' sichern
+
+        C_SharedData.ID_User = UserID
         C_Position.LoadFormDX(Me)
+        C_SharedData.ID_User = Hold
         ShowDialog()
 
         Return bolChange
