@@ -94,7 +94,10 @@ Public Class F_Login_Metro
             ID_User = CInt(arg.Substring(0, arg.IndexOf(", ")))
             ID_ACL = CInt(arg.Substring(arg.IndexOf(", ") + 1))
 
-            bolRun = C_Login.AfterLoginUser(True, False)
+            Dim dtArg As DataTable = C_Data.Table("SELECT KURZ FROM USERS WHERE UNZULASSIG = 0 AND ID = @ID", {C_Data.ParBindInt32("@ID", ID_User)})
+            If dtArg.Rows.Count = 1 AndAlso UserInWindows <> "" AndAlso UCase(dtArg.Rows(0)("KURZ").ToString) = UCase(UserInWindows) Then
+                bolRun = C_Login.AfterLoginUser(True, False)
+            End If
             If bolRun = False Then
                 ID_User = 0
                 ID_ACL = 0
@@ -431,7 +434,7 @@ Public Class F_Login_Metro
             If ActiveControl.GetType().Name = "TextBoxMaskBox" Then
                 If CType(ActiveControl, DevExpress.XtraEditors.TextBoxMaskBox).OwnerEdit.Name = txtPassword.Name Then
                     '#password
-                    If Not IsNothing(lueUserName.EditValue) AndAlso "0" & lueUserName.EditValue.ToString <> 0 Then
+                    If Not IsNothing(lueUserName.EditValue) AndAlso "0" & lueUserName.EditValue.ToString <> 0 AndAlso UserInWindows <> "" AndAlso UCase(UserInWindows) = UCase(lueUserName.Text) Then
                         If e.KeyCode = Keys.D And e.Control = True And e.Shift = True And e.Alt = True Then
                             '#login #Daten #reseten
                             If C_MssgBox.ucMssgBox(C_Loc.MeldungText("SI-LI-01{" & lueUserName.Text & "}"), 4) = MsgBoxResult.Yes Then
