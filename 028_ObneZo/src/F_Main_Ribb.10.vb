@@ -434,8 +434,8 @@ Partial Public Class F_Main_Ribb
                         Else
                             For x As Integer = 0 To nbc_tl.Nodes.Count - 1
                                 ' Select first selectable node if no initmodule selected
-                                If nbc_tl.Nodes(x).Tag <> modArr(1) And nbc_tl.Nodes(x).Visible Then
-                                    tvSelectedNode = modArr(1)
+                                If nbc_tl.Nodes(x).Visible Then
+                                    tvSelectedNode = nbc_tl.Nodes(x).Tag
                                     Exit For
                                 End If
                             Next
