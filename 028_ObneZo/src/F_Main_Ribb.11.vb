@@ -279,6 +279,7 @@ Partial Public Class F_Main_Ribb
                     gvMain.RefreshData()
                 End If
             End If
+            frmS.Dispose()
         End If
 
     End Sub
