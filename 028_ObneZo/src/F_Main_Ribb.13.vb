@@ -186,6 +186,7 @@ Partial Public Class F_Main_Ribb
                         .nbc_Load(nbc)
                     End With
                 End If
+                frmngmnu.Dispose()
             Case 2 'edit group
                 Dim frmngmnu As New F_MenuNBG
                 If frmngmnu.Run("EDIT_GROUP", e.Item.Tag, "") Then
@@ -193,6 +194,7 @@ Partial Public Class F_Main_Ribb
                         .nbc_Load(nbc)
                     End With
                 End If
+                frmngmnu.Dispose()
             Case 3 'delete group
                 ' The group's own menu row is the one without a NODE_TAG. If none exists, there is
                 ' no prompt and nothing is deleted. Only the first match is used.
@@ -331,8 +333,9 @@ Partial Public Class F_Main_Ribb
                     ' mnusub and the tag is mnutxt.
                     Me.nbc_tl.AppendNode(New Object() {mnusub}, nd).Tag = mnutxt
                 End If
-                Me.nbc_tl.OptionsBehavior.Editable = Not Me.nbc_tl.OptionsBehavior.Editable
+                Me.nbc_tl.OptionsBehavior.Editable = True
                 Me.nbc_tl.ShowEditor()
+                .Dispose()
             End With
         End If
     End Sub
@@ -347,8 +350,9 @@ Partial Public Class F_Main_Ribb
                     ' as a top-level node.
                     Me.nbc_tl.AppendNode(New Object() {mnusub}, Me.nbc_tl.FocusedNode).Tag = mnutxt
                 End If
-                Me.nbc_tl.OptionsBehavior.Editable = Not Me.nbc_tl.OptionsBehavior.Editable
+                Me.nbc_tl.OptionsBehavior.Editable = True
                 Me.nbc_tl.ShowEditor()
+                .Dispose()
             End With
         End If
     End Sub
@@ -360,7 +364,7 @@ Partial Public Class F_Main_Ribb
                 If .Run("EDIT_NODE", Me.nbc.ActiveGroup.Tag, Me.nbc_tl.FocusedNode.Tag, Me.nbc_tl.FocusedNode, mnutxt) Then
                     ' Only column 0 is rewritten. The node's Tag is kept.
                     Me.nbc_tl.FocusedNode.SetValue(0, mnutxt)
-                    Me.nbc_tl.OptionsBehavior.Editable = Not Me.nbc_tl.OptionsBehavior.Editable
+                    Me.nbc_tl.OptionsBehavior.Editable = True
                     Me.nbc_tl.ShowEditor()
                 End If
                 .Dispose()
@@ -378,15 +382,23 @@ Partial Public Class F_Main_Ribb
                 ' confirmation the tree node is removed either way.
                 If tblCM.Rows.Count = 1 Then
                     intRes = tblCM.Rows(0).Item(0)
-                    ' Direct children are removed before the node row itself. The "0" prefix still
+                    ' All descendants are removed before the node row itself. The "0" prefix still
                     ' yields a valid integer literal, for example "=042" for 42.
-                    C_Data.ExecuteSQL("DELETE FROM CUSTOM_MENU WHERE ID_PARENT =0" & intRes)
+                    DeleteCustomMenuChildren(intRes)
                     C_Data.ExecuteSQL("DELETE FROM CUSTOM_MENU WHERE ID =0" & intRes)
                 End If
                 tblCM = Nothing
                 Me.nbc_tl.DeleteNode(Me.nbc_tl.FocusedNode)
             End If
         End If
+    End Sub
+
+    Private Sub DeleteCustomMenuChildren(ByVal intParent As Integer)
+        Dim tblCh As DataTable = C_Data.Table("SELECT ID FROM CUSTOM_MENU WHERE ID_PARENT =0" & intParent)
+        For Each rowCh As DataRow In tblCh.Rows
+            DeleteCustomMenuChildren(CInt(rowCh.Item(0)))
+        Next
+        C_Data.ExecuteSQL("DELETE FROM CUSTOM_MENU WHERE ID_PARENT =0" & intParent)
     End Sub
 
     Private Sub gcLV_Click(sender As Object, e As EventArgs) Handles gcLV.Click
