@@ -182,8 +182,8 @@ Partial Public Class F_Main_Ribb
 
     ''' <summary>
     ''' A slave instance only releases its MDI state, with no add-on, logout or backup. For the main
-    ''' instance, the refresh manager is disposed and APP/CLOSE runs before any of the cancel checks
-    ''' below, so a cancelled close has already done both.
+    ''' instance, the refresh manager is disposed and APP/CLOSE runs only after the cancel checks
+    ''' below have passed.
     ''' </summary>
     Private Sub F_Main_Ribb_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.bolSlaveForm Then
@@ -191,11 +191,6 @@ Partial Public Class F_Main_Ribb
 
             Exit Sub
         End If
-
-        cl_refreshManager?.Dispose()
-
-        Dim ofa As New C_FormAction(Me)
-        ofa.ExecuteCustomAddOn("APP", "CLOSE", FillParamters("APP_CLOSE", ""))
 
         ' A logged-in user (ID <> 0) can cancel the close: while mail is still sending, when
         ' SI-GL-04 is answered No, or when CloseF_Main returns False.
@@ -214,6 +209,14 @@ Partial Public Class F_Main_Ribb
                     Exit Sub
                 End If
             End If
+        End If
+
+        cl_refreshManager?.Dispose()
+
+        Dim ofa As New C_FormAction(Me)
+        ofa.ExecuteCustomAddOn("APP", "CLOSE", FillParamters("APP_CLOSE", ""))
+
+        If C_SharedData.ID_User <> 0 Then
 
             ' Position save, MDI close and logout happen only after every cancel check has passed.
             ' Logout comes last.
@@ -385,8 +388,20 @@ Partial Public Class F_Main_Ribb
             Next
         End If
 
-        ' Assigning replaces the previous dropdown.
+        ' Assigning replaces the previous dropdown, which is then released with its items.
+        Dim oldPm As PopupMenu = TryCast(bbiBearbeitenQuick.DropDownControl, PopupMenu)
         bbiBearbeitenQuick.DropDownControl = lpm
+        If oldPm IsNot Nothing AndAlso oldPm IsNot lpm Then
+            Dim oldItems As New List(Of BarItem)
+            For Each lnk As BarItemLink In oldPm.ItemLinks
+                oldItems.Add(lnk.Item)
+            Next
+            oldPm.Dispose()
+            For Each oldItem As BarItem In oldItems
+                RemoveHandler oldItem.ItemClick, AddressOf bbiBearbeitenQuick_ItemClick
+                oldItem.Dispose()
+            Next
+        End If
 
     End Sub
 
@@ -444,7 +459,7 @@ Partial Public Class F_Main_Ribb
             Return
         End If
         AppointmentDataAdapter.Update(ds.Tables("Appointments"))
-        AppointmentDataAdapter.ContinueUpdateOnError = True
+        AppointmentDataAdapter.ContinueUpdateOnError = False
         ds.AcceptChanges()
     End Sub
 
