@@ -267,11 +267,14 @@ Partial Public Class F_Main_Ribb
 
 
         Dim allFiles() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
+        Dim oMoveFiles As String = ""
         For Each sourceFileName As String In allFiles
           Dim destFileName As String = System.IO.Path.Combine(oPath, System.IO.Path.GetFileName(sourceFileName))
+          If String.Equals(System.IO.Path.GetFullPath(sourceFileName), System.IO.Path.GetFullPath(destFileName), StringComparison.OrdinalIgnoreCase) Then Continue For
           ' File.Copy and File.Move are called without overwrite, so an existing target is deleted
           ' first. If the delete fails, this file is skipped and the rest of the drop goes on.
-          If System.IO.File.Exists(destFileName) Then
+          ' For a right-drag, ClickHandler deletes it only after the user picks an entry.
+          If e.Effect = DragDropEffects.Copy AndAlso System.IO.File.Exists(destFileName) Then
             Try
               System.IO.File.Delete(destFileName)
             Catch ex As Exception
@@ -282,38 +285,14 @@ Partial Public Class F_Main_Ribb
             End Try
           End If
           If destFileName <> "" Then
-            ' Move never moves the file straight away. Each dropped file gets its own menu, and
-            ' ClickHandler copies or moves it only after the user picks an entry.
+            ' Move never moves the file straight away. All dropped files share one menu, and
+            ' ClickHandler copies or moves them only after the user picks an entry.
             If e.Effect = DragDropEffects.Move Then
               ' Verschieben soll funktionieren in der Form: Die Datei soll in Import bleiben, wenn sie verarbeitet wird.
               ' In importiert und abgewiesen soll die Datei fehlen. Solange alle Importformen die Datei löschen,
               ' müssen wir Dragdrop Move über ein Kontextmenü und Move/Copy selber regeln
 
-              Dim mnu As New ContextMenuStrip
-              With mnu.Items
-                Dim itm As New ToolStripMenuItem
-                With itm
-                  .Text = "Ausschneiden$"
-                  .Name = "MOVE"
-                  ' Tab cannot occur in a Windows path, so it safely separates source and target
-                  ' for the Split in ClickHandler.
-                  .Tag = sourceFileName & vbTab & destFileName
-                End With
-                .Add(itm)
-                itm = New ToolStripMenuItem
-                With itm
-                  .Text = "Kopieren$"
-                  .Name = "COPY"
-                  .Tag = sourceFileName & vbTab & destFileName
-                End With
-                .Add(itm)
-              End With
-
-              mnu.RenderMode = ToolStripRenderMode.System
-              AddHandler mnu.ItemClicked, AddressOf ClickHandler
-              ' DragEventArgs X and Y are screen coordinates, which is what this Show overload
-              ' expects.
-              mnu.Show(e.X, e.Y)
+              oMoveFiles &= IIf(oMoveFiles = "", "", vbLf) & sourceFileName & vbTab & destFileName
 
             Else ' e.Effect = DragDropEffects.Copy
               System.IO.File.Copy(sourceFileName, destFileName)
@@ -321,6 +300,35 @@ Partial Public Class F_Main_Ribb
             End If
           End If
         Next
+
+        If oMoveFiles <> "" Then
+          Dim mnu As New ContextMenuStrip
+          With mnu.Items
+            Dim itm As New ToolStripMenuItem
+            With itm
+              .Text = "Ausschneiden$"
+              .Name = "MOVE"
+              ' Tab and line feed cannot occur in a Windows path, so they safely separate source,
+              ' target and files for the Split in ClickHandler.
+              .Tag = oMoveFiles
+            End With
+            .Add(itm)
+            itm = New ToolStripMenuItem
+            With itm
+              .Text = "Kopieren$"
+              .Name = "COPY"
+              .Tag = oMoveFiles
+            End With
+            .Add(itm)
+          End With
+
+          mnu.RenderMode = ToolStripRenderMode.System
+          AddHandler mnu.ItemClicked, AddressOf ClickHandler
+          AddHandler mnu.Closed, Sub(s, a) Me.BeginInvoke(New Action(Sub() CType(s, ContextMenuStrip).Dispose()))
+          ' DragEventArgs X and Y are screen coordinates, which is what this Show overload
+          ' expects.
+          mnu.Show(e.X, e.Y)
+        End If
 
     End Select
 
@@ -335,13 +343,19 @@ Partial Public Class F_Main_Ribb
     Select Case e.ClickedItem.Name
       Case "COPY"
         sAll = e.ClickedItem.Tag.ToString
-        all = sAll.Split(vbTab)
-        System.IO.File.Copy(all(0), all(1))
+        For Each sPair As String In sAll.Split(vbLf)
+          all = sPair.Split(vbTab)
+          If System.IO.File.Exists(all(1)) Then System.IO.File.Delete(all(1))
+          System.IO.File.Copy(all(0), all(1))
+        Next
         Call RefreshListView("")
       Case "MOVE"
         sAll = e.ClickedItem.Tag.ToString
-        all = sAll.Split(vbTab)
-        System.IO.File.Move(all(0), all(1))
+        For Each sPair As String In sAll.Split(vbLf)
+          all = sPair.Split(vbTab)
+          If System.IO.File.Exists(all(1)) Then System.IO.File.Delete(all(1))
+          System.IO.File.Move(all(0), all(1))
+        Next
         Call RefreshListView("")
     End Select
   End Sub
