@@ -29,13 +29,12 @@ Partial Public Class F_Main_Ribb
       Return bolSlaveForm
     End Get
     Set(value As Boolean)
-      ' Any assignment, including False, disables these four items, and nothing here turns them
-      ' back on.
+      ' These four items are disabled on a slave form and enabled otherwise.
       bolSlaveForm = value
-      bbiACL.Enabled = False
-      bsiBenutzer.Enabled = False
-      bsiVertreter.Enabled = False
-      bbiMainStart.Enabled = False
+      bbiACL.Enabled = Not value
+      bsiBenutzer.Enabled = Not value
+      bsiVertreter.Enabled = Not value
+      bbiMainStart.Enabled = Not value
     End Set
   End Property
 
