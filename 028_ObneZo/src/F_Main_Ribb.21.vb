@@ -76,7 +76,7 @@ Partial Public Class F_Main_Ribb
         Dim tmpPath As String = IO.Path.Combine(
             IO.Path.GetTempPath(),
             "Vertrag_" & C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & idArray(0)).Rows(0)(0).ToString & "_" &
-            c_format.to_string(Now.Date, "yyyyMMdd") & "T" & c_format.to_string(Now, "hhmmss") & ".xml")
+            c_format.to_string(Now.Date, "yyyyMMdd") & "T" & c_format.to_string(Now, "HHmmss") & ".xml")
         Dim xmml As New C_Vertrag_XML()
 
         ' The XML goes to the temp folder first, and the folder is only asked for when Gen reports
@@ -112,7 +112,7 @@ Partial Public Class F_Main_Ribb
         Dim tmpPath As String = IO.Path.Combine(
             IO.Path.GetTempPath(),
             "Vertrag_" & C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & idArray(0)).Rows(0)(0).ToString & "_" &
-            c_format.to_string(Now.Date, "yyyyMMdd") & "T" & c_format.to_string(Now, "hhmmss") & ".xml")
+            c_format.to_string(Now.Date, "yyyyMMdd") & "T" & c_format.to_string(Now, "HHmmss") & ".xml")
         Dim xmml As New C_Vertrag_XML()
 
         If xmml.Gen(IDs, tmpPath) Then
