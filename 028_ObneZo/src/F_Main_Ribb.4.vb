@@ -51,6 +51,7 @@ Partial Public Class F_Main_Ribb
                                                             "FROM CUSTOM_MENU " &
                                                             "WHERE NODE_TAG = '" & strNodeKey.Replace("'", "''") & "'"
                                                             ).Rows(0)("SQL_COMMAND"))
+                Dim strSQL As String = strTemp
                 Try
                     dt = C_Data.Table(strTemp)
                     gcLV.DataSource = dt
@@ -94,7 +95,7 @@ Partial Public Class F_Main_Ribb
                     WaitFormDialog.CloseForm()
                     C_MssgBox.ucMssgBox("Benutzerdefinierter Knoten - SQL Fehler:" & vbNewLine & vbNewLine &
                                         exc.Message() & vbNewLine & vbNewLine &
-                                        "SQL" & vbNewLine & strTemp, ucMssgBoxTyp.Error)
+                                        "SQL" & vbNewLine & strSQL, ucMssgBoxTyp.Error)
                     gcLV.DataSource = New DataTable
                     ' Clears the columns so none are left over from the previously shown node.
                     gvMain.Columns.Clear()
@@ -168,7 +169,7 @@ Partial Public Class F_Main_Ribb
                                                  C_Data.ParBindInt32("pID_ACL", C_SharedData.ID_ACL)})
                         If dtNamOrg.Rows.Count > 0 Then
                             If dtNamOrg.Rows.Item(0).Item(0).ToString() <> "" Then
-                                Dim lines As String() = File.ReadAllLines(strFileFull)
+                                Dim lines As String() = File.ReadAllLines(strFileFull, System.Text.Encoding.GetEncoding(1252))
                                 For j = 0 To UBound(lines)
                                     ' Each line is wrapped in `",` and `,"` so that splitting on
                                     ' `","` puts the first quoted field at index 1. Example:
@@ -186,8 +187,8 @@ Partial Public Class F_Main_Ribb
                                     End If
                                 Next
                                 strFile = Path.Combine(Path.GetDirectoryName(strFileFull), dtNamOrg.Rows.Item(0).Item(0).ToString() & ".WFP")
-                                ' UTF-8 kann csv nicht lesen, daher ASCII schreiben
-                                System.IO.File.WriteAllLines(strFile, lines, System.Text.Encoding.ASCII)
+                                ' UTF-8 kann csv nicht lesen, daher ANSI schreiben
+                                System.IO.File.WriteAllLines(strFile, lines, System.Text.Encoding.GetEncoding(1252))
                                 My.Computer.FileSystem.DeleteFile(strFileFull)
                             End If
                         End If
