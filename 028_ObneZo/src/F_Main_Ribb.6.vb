@@ -723,6 +723,8 @@ C_Data.Table("SELECT ID FROM EINST_COCKPIT WHERE TYPE = 'TABLE' AND NODE_TAG ='"
 
         If cl_Alert.Table <> "" Then
             bbiAlert.Visibility = BarItemVisibility.Always
+        Else
+            bbiAlert.Visibility = BarItemVisibility.Never
         End If
         InitBearbeitenQuickButtons()
 
