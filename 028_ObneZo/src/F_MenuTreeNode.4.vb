@@ -20,7 +20,7 @@ Partial Public Class F_MenuTreeNode
                 ' space. For example, "-a" with "%ID%" picked becomes "-a %ID%".
                 If iCursorStart > 0 Then
                     tbParameter.Text = tbParameter.Text.Insert(iCursorStart, strParameter)
-                    tbParameter.SelectionStart = Len(strParameter) + iCursorStart + 1
+                    tbParameter.SelectionStart = Len(strParameter) + iCursorStart
                 Else
                     tbParameter.Text = tbParameter.Text + " " + strParameter
                     tbParameter.SelectionStart = Len(tbParameter.Text) + 1
