@@ -74,8 +74,9 @@ Partial Public Class F_NewsEdit
                 clbTarget.SetItemChecked(item, False)
             Next
         End If
-        ' ReadOnly is only ever ORed here, so once set this handler never clears it.
-        recNews.ReadOnly = recNews.ReadOnly Or aktion
+        ' Outside edit mode (bbiClose enabled) the editor stays read-only; in edit mode ReadOnly
+        ' follows the chosen category, so it is cleared again for other categories.
+        recNews.ReadOnly = bbiClose.Enabled Or aktion
         ' This reads the editor's updated flag, so the target list follows the editor.
         clbTarget.ReadOnly = recNews.ReadOnly Or aktion
     End Sub
