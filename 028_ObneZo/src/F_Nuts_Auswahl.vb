@@ -100,7 +100,7 @@ Public Class F_Nuts_Auswahl
 
     Private Sub bbiAuswahl_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiAuswahl.ItemClick
         For Each N As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeList1.GetAllCheckedNodes
-            RetId = RetId & IIf(RetId = "", "", ",") & N.Tag
+            If N.Tag IsNot Nothing Then RetId = RetId & IIf(RetId = "", "", ",") & N.Tag
         Next
         bolRun = True
         Me.Close()
