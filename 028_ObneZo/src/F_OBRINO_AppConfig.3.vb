@@ -172,17 +172,15 @@ Partial Public Class F_OBRINO_AppConfig
         ucSONST.SaveData()
 
         ' An empty grid or no checked users removes every assignment of this configuration.
-        If gvUsers.DataRowCount = 0 Then
+        If CType(gcUsers.DataSource, System.Data.DataTable).Rows.Count = 0 Then
             C_Data.ExecuteSQL("DELETE FROM OBRINO_APP_KONFIG_USERS WHERE ID_OBRINO_APP_KONFIG=" & ID_AppKonfig)
         Else
             Dim ids As New List(Of String)
-            For i = 0 To gvUsers.RowCount - 1
-                Dim rowHandle = gvUsers.GetRowHandle(i)
+            For Each dataRow As System.Data.DataRow In CType(gcUsers.DataSource, System.Data.DataTable).Rows
 
-                ' Only rows with CHCK set are collected. A row handle without a data row yields
-                ' Nothing and is skipped.
-                If gvUsers.GetDataRow(rowHandle) IsNot Nothing AndAlso gvUsers.GetDataRow(rowHandle).Item("CHCK") Then
-                    ids.Add(gvUsers.GetDataRow(rowHandle).Item("ID"))
+                ' Only rows with CHCK set are collected, including rows hidden by a grid filter.
+                If dataRow.Item("CHCK") Then
+                    ids.Add(dataRow.Item("ID"))
                 End If
             Next
 
