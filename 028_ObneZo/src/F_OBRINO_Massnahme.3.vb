@@ -34,14 +34,6 @@ Partial Public Class F_OBRINO_Massnahme
         frmAction.CustomRibbonAction("OBRINO", AddressOf GetSelectedIDs)
         Call SetQuasatorGemarkungCaption()
 
-        ' A lock is only taken for modal opens of a saved record. If someone else holds it, the
-        ' form falls back to read-only instead of refusing to open.
-        If (pModal) AndAlso pIdOBRINO_KopfByRef > 0 Then
-            If Not C_Lock.LockOn("ID_OBRINO_KOPF", pIdOBRINO_KopfByRef) Then
-                pReadOnly = True
-            End If
-        End If
-
         IdOBRINO_Kopf = pIdOBRINO_KopfByRef
         bolReadOnly = pReadOnly
         bolModal = pModal
@@ -74,6 +66,14 @@ Partial Public Class F_OBRINO_Massnahme
                 If xtcMain.SelectedTabPage Is Nothing Then
                     C_MssgBox.Meldung("FE-G1-25", ucMssgBoxTyp.Ok, "", "")
                     Return
+                End If
+            End If
+
+            ' A lock is only taken for modal opens of a saved record. If someone else holds it, the
+            ' form falls back to read-only instead of refusing to open.
+            If (pModal) AndAlso pIdOBRINO_KopfByRef > 0 Then
+                If Not C_Lock.LockOn("ID_OBRINO_KOPF", pIdOBRINO_KopfByRef) Then
+                    bolReadOnly = True
                 End If
             End If
 
