@@ -50,9 +50,11 @@ Partial Public Class F_OBRINO_Massnahme
                 ElseIf CBool(T.Rows(0).Item("IST_SONSTIGES")) Then
                     PlanUi = New ucOBRINO_PlanSonstige
                 Else
+                    WaitCursor.Close()
                     Return Nothing
                 End If
             Else
+                WaitCursor.Close()
                 Return Nothing
             End If
             T = Nothing
