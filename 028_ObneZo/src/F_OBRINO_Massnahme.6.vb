@@ -317,7 +317,9 @@ Partial Public Class F_OBRINO_Massnahme
     Private Sub Save_Ausfuhrende()
         ' MERGE cannot be built with an empty source, so an empty grid is handled by deleting all
         ' executors of the header directly.
-        If gvAusfuhrendeData.DataRowCount = 0 Then
+        ' Rows hidden by a grid filter are read too; rows deleted in the grid are left out.
+        Dim rows() As DataRow = CType(gcAusfuhrendeData.DataSource, DataTable).Select()
+        If rows.Length = 0 Then
             ' The "0" prefix is concatenated with the header ID as text: ID 57 gives "057", which
             ' SQL Server reads as 57.
             Table("DELETE FROM OBRINO_KOPF_AUSFUEHRENDE WHERE ID_OBRINO_KOPF = 0" & IdOBRINO_Kopf)
@@ -325,17 +327,15 @@ Partial Public Class F_OBRINO_Massnahme
         End If
 
         Dim strSQL As New List(Of String)
-        For i = 0 To gvAusfuhrendeData.RowCount - 1
-            Dim rHandle As Integer = gvAusfuhrendeData.GetRowHandle(i)
-            If gvAusfuhrendeData.GetDataRow(rHandle) Is Nothing Then Continue For
+        For Each r As DataRow In rows
             ' Each grid row becomes a literal SELECT, and these are joined with UNION ALL into the
             ' MERGE source. New rows carry ID 0, never match an existing row and are inserted. ID
             ' is left out of the INSERT column list.
             strSQL.Add(
-                                            "SELECT " & SqlNumber(gvAusfuhrendeData.GetRowCellValue(rHandle, "ID"), "0") & " ID," &
+                                            "SELECT " & SqlNumber(r("ID"), "0") & " ID," &
                                                        IdOBRINO_Kopf & " ID_OBRINO_KOPF," &
-                                                       SqlNumber(gvAusfuhrendeData.GetRowCellValue(rHandle, "ID_ADR_AUSFUEHRENDE"), "NULL") & " ID_ADR_AUSFUEHRENDE," &
-                                                       If(gvAusfuhrendeData.GetRowCellValue(rHandle, "BEMERKUNG").ToString() = "", "NULL", "'" & Replace(gvAusfuhrendeData.GetRowCellValue(rHandle, "BEMERKUNG").ToString(), "'", "''") & "'") & " BEMERKUNG," &
+                                                       SqlNumber(r("ID_ADR_AUSFUEHRENDE"), "NULL") & " ID_ADR_AUSFUEHRENDE," &
+                                                       If(r("BEMERKUNG").ToString() = "", "NULL", "'" & Replace(r("BEMERKUNG").ToString(), "'", "''") & "'") & " BEMERKUNG," &
                                                        String.Format("{0} ID_USERS, {0} ID_USERS_ANDERUNG, {1} DATUM, {1} DATUM_ANDERUNG   ", ID_User, "GETDATE()")
                                         )
         Next
