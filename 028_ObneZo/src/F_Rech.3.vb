@@ -62,11 +62,11 @@ Partial Public Class F_Rech
      " SELECT DATUM_GESPERRT, DATUM_STORNO, DATUM_FREIGABE , RECH_KOPF.IST_ABSCHLAGSZAHLUNG FROM RECH_KOPF" &
      " WHERE RECH_KOPF.ID = " & IdRechKopf)
     ' isAbchliessen is True as soon as a release date is stored.
-    isAbchliessen = Not IsDBNull(tblInfo.Rows(0).Item("DATUM_FREIGABE"))
+    isAbchliessen = tblInfo.Rows.Count > 0 AndAlso Not IsDBNull(tblInfo.Rows(0).Item("DATUM_FREIGABE"))
 
     ' A cancelled invoice is always read-only, whatever the caller passed or the lock gave.
     ' istStorned later selects the cancellation document tab.
-    If Not IsDBNull(tblInfo.Rows(0).Item("DATUM_STORNO")) Then
+    If tblInfo.Rows.Count > 0 AndAlso Not IsDBNull(tblInfo.Rows(0).Item("DATUM_STORNO")) Then
       bolReadOnly = True : istStorned = True
     End If
 
@@ -74,10 +74,10 @@ Partial Public Class F_Rech
 
 
     'check ob Abbschlagszahlung Checkbox oder Buttonanzeigt
-    bciAbschlagZahlung.Checked = tblInfo.Rows(0)("IST_ABSCHLAGSZAHLUNG")
+    bciAbschlagZahlung.Checked = tblInfo.Rows.Count > 0 AndAlso CBool(tblInfo.Rows(0)("IST_ABSCHLAGSZAHLUNG"))
     ' On a down payment invoice the article and down payment panels cannot be maximized, so their
     ' edit controls never open. The plain button is swapped for the checkbox.
-    If tblInfo.Rows(0)("IST_ABSCHLAGSZAHLUNG") Then
+    If tblInfo.Rows.Count > 0 AndAlso CBool(tblInfo.Rows(0)("IST_ABSCHLAGSZAHLUNG")) Then
       bbiAbschlagszahlung.Visibility = BarItemVisibility.Never
       bciAbschlagZahlung.Visibility = BarItemVisibility.Always
       docHolz.Properties.AllowMaximize = DefaultBoolean.False
