@@ -96,7 +96,7 @@ Partial Public Class F_Rech
       Exit Sub
     End If
     Me.Text = ColString("722") & " (" & dt.Rows(0)("LANG").ToString & ")  " & dt.Rows(0)("NUMMER").ToString &
-     If(dt.Rows(0)("DATUM_STORNO").ToString = "", "", "  ( " & ColString("3211") & ":" & c_format.to_string(dt.Rows(0)("DATUM_STORNO").ToString & " )", "dd.MM.yyyy"))
+     If(dt.Rows(0)("DATUM_STORNO").ToString = "", "", "  ( " & ColString("3211") & ":" & c_format.to_string(dt.Rows(0)("DATUM_STORNO"), "dd.MM.yyyy") & " )")
     docArtikel.Caption = ColString("839") &
                          If(IsDBNull(dt.Rows(0)("NETTOPREIS_WAREN")), "", Space(7) & ColString("840") & c_format.to_string(dt.Rows(0)("NETTOPREIS_WAREN"), "#,##0.00"))
     docVertrag.Caption = dt.Rows(0)("BEZEICHNUNG_VERTRAG").ToString
