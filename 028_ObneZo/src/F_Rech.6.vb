@@ -171,6 +171,8 @@ Partial Public Class F_Rech
         If Not myUcPDF.Run(TheFileName, pdfByte) Then
             myUcPDF.Dispose()
             IO.File.Delete(TheFileName)
+            myForm.Dispose()
+            Exit Sub
         End If
         myForm.Controls.Add(myUcPDF)
         myForm.Text = IO.Path.GetFileName(pPath)
@@ -182,6 +184,7 @@ Partial Public Class F_Rech
         ctl = Nothing
         myForm.ShowDialog()
         myUcPDF.Dispose()
+        myForm.Dispose()
         IO.File.Delete(TheFileName)
         If myUcPDF.bolChange Then
         End If
