@@ -56,12 +56,13 @@ Partial Public Class F_RechJournal
             ' XML PATH('') joins them as ", N1 (d1 k1), N2 (d2 k2)", and STUFF(...,1,2,'') removes
             ' the first ", ". The subquery refers to the outer RECH_KOPF, so it only works inside
             ' the main SELECT.
-            strAusfuehrungsdatum = "STUFF((SELECT ', '+A.NUMMER+' ('+CONVERT(VARCHAR, A.DATUM_RECH ,104) +' '+ ADR.KURZBEZEICHNUNG+')'" &
+            strAusfuehrungsdatum = "STUFF((SELECT ', '+A.NUMMER+' ('+CONVERT(VARCHAR, A.DATUM_RECH ,104) +' '+ ADR_A.KURZBEZEICHNUNG+')'" &
                                    " FROM RECH_KOPF A" &
                                    " INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = A.ID_T_KAT_ADRESS AND T_KAT_ADRESS.IST_AUSGANGSRECHNUNG = 1" &
                                    " INNER JOIN RECH_HOLZ_HAB B ON B.ID_RECH_KOPF = A.ID" &
                                    " INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID AND RECH_HOLZ_HAB.ID_HAB = B.ID_HAB" &
-                                   " GROUP BY A.NUMMER,A.DATUM_RECH" &
+                                   " INNER JOIN ADR ADR_A ON ADR_A.ID = A.ID_ADR_KU" &
+                                   " GROUP BY A.NUMMER,A.DATUM_RECH,ADR_A.KURZBEZEICHNUNG" &
                                    " ORDER BY A.NUMMER" &
                                    " FOR XML PATH('')),1,2,'') AS AUSRECH,"
         Else
@@ -269,6 +270,7 @@ Partial Public Class F_RechJournal
             ' Only level-2 nodes produce rows. The condition joins the WHERE clause, so the query
             ' still runs and the grid still gets its column schema.
             strSQL &= " AND 1=2"
+            strSQLWhere &= " AND 1=2"
         End If
 
         Dim dsJournal As DataSet
