@@ -341,6 +341,8 @@ Partial Public Class F_RechJournal
                     End Select
                 Next
 
+                RemoveHandler focusedGv.FocusedRowChanged, AddressOf FocusedDetailRowChanged
+                RemoveHandler focusedGv.RowCountChanged, AddressOf DetailRowCountChanged
                 AddHandler focusedGv.FocusedRowChanged, AddressOf FocusedDetailRowChanged
                 AddHandler focusedGv.RowCountChanged, AddressOf DetailRowCountChanged
                 .BestFitColumns()
@@ -349,12 +351,12 @@ Partial Public Class F_RechJournal
         EnableButtons(True)
     End Sub
 
-    Private Sub FocusedDetailRowChanged()
+    Private Sub FocusedDetailRowChanged(sender As Object, e As FocusedRowChangedEventArgs)
         EnableButtons(True)
     End Sub
 
-    Private Sub DetailRowCountChanged()
-        FocusedDetailRowChanged()
+    Private Sub DetailRowCountChanged(sender As Object, e As EventArgs)
+        FocusedDetailRowChanged(sender, Nothing)
     End Sub
 
     ''' <summary>
@@ -372,6 +374,7 @@ Partial Public Class F_RechJournal
     ''' </summary>
     Private Sub bbiLoschen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiLoschen.ItemClick
         Dim ID As Integer = CInt(focusedGv.GetDataRow(focusedGv.FocusedRowHandle)("ID").ToString)
+        Dim IDRechKopf As Integer = focusedGv.GetFocusedRowCellValue("ID_RECH_KOPF")
         If C_Rech.deleteRechZahlung(ID) Then
             focusedGv.GetFocusedDataRow.Delete()
             ' This lets the detail view move its focus to a remaining row before that row is read.
@@ -385,7 +388,7 @@ Partial Public Class F_RechJournal
                     ID = CInt(.Item("ID").ToString)
                 End If
             End With
-            RefreshGrid(focusedGv.GetFocusedRowCellValue("ID_RECH_KOPF"), ID)
+            RefreshGrid(IDRechKopf, ID)
             EnableButtons(True)
         End If
     End Sub
