@@ -91,6 +91,7 @@ Partial Public Class F_RechJournal
                                                " WHERE ID = " & SqlIdValue(uchMandant.ValueID))
             ' Non-empty parts are joined with single spaces, e.g. FIRMA "A", NAME "B", VORNAME "",
             ' NAMENSZUSATZ "C" gives "A B C".
+            If dtb.Rows.Count = 0 Then Exit Sub
             KontoInHaber = dtb.Rows(0).Item("FIRMA").ToString & IIf(dtb.Rows(0).Item("NAME").ToString = "", "", " " & dtb.Rows(0).Item("NAME").ToString) & IIf(dtb.Rows(0).Item("VORNAME").ToString = "", "", " " & dtb.Rows(0).Item("VORNAME").ToString) &
                IIf(dtb.Rows(0).Item("NAMENSZUSATZ").ToString = "", "", " " & dtb.Rows(0).Item("NAMENSZUSATZ").ToString)
             ' Trims, turns every "&" into a space, then keeps at most 70 characters.
