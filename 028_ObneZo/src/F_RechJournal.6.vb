@@ -168,7 +168,7 @@ Partial Public Class F_RechJournal
                                                       " LEFT JOIN ADR ADR1 ON ADR1.ID = RECH_KOPF.ID_ADR_KU" & _
                                                       " LEFT JOIN ADR_WB ON ADR_WB.ID_ADR = ADR1.ID" & _
                                                       " LEFT JOIN ADR ON ADR.ID = " & IIf(Not ar AndAlso btsiAuszahlungFBG.Checked, "ADR_WB.ID_ADR_WBFBG", "ADR1.ID") & _
-                                                      " LEFT JOIN (Select RECH_KOPF.ID As ID_RECH_KOPF,ADR_BANK.ID As ID_ADR_BANK,RANK() OVER(PARTITION BY RECH_KOPF.ID  ORDER BY ADR_BANK.DAT_VON DESC,ADR_BANK.DAT_BIS ASC) As ROW1" & _
+                                                      " LEFT JOIN (Select RECH_KOPF.ID As ID_RECH_KOPF,ADR_BANK.ID As ID_ADR_BANK,ROW_NUMBER() OVER(PARTITION BY RECH_KOPF.ID  ORDER BY ADR_BANK.DAT_VON DESC,ADR_BANK.DAT_BIS ASC) As ROW1" & _
                                                       " From RECH_KOPF" & _
                                                       " Left Join ADR On ADR.ID = RECH_KOPF.ID_ADR_KU" & _
                                                       " LEFT JOIN ADR_WB ON ADR_WB.ID_ADR = ADR.ID" & _
@@ -245,7 +245,7 @@ Partial Public Class F_RechJournal
 
         If ar Then    'Sepa-Lastschrift
 
-            tmp_file = folder_dav & "ObneZoSEPA008_" & CalbeTra.c_format.to_string(Now.Date, "yyyyMMdd") & "T" & CalbeTra.c_format.to_string(Now(), "hhmmss") & ".xml"
+            tmp_file = folder_dav & "ObneZoSEPA008_" & CalbeTra.c_format.to_string(Now.Date, "yyyyMMdd") & "T" & CalbeTra.c_format.to_string(Now(), "HHmmss") & ".xml"
 
             Dim ret_code As Boolean = False
             ' The schema name picks both the writer and the XSD used below. An unknown name leaves
@@ -270,11 +270,11 @@ Partial Public Class F_RechJournal
 
             sFILE = "SepaXSD\" & bsiSepaXSD.Name
             file_dav = folder_dav & "LS_" & dateiname & "_" & CalbeTra.c_format.to_string(Now.Date, "ddMMyyyy") & "T" & _
-                       CalbeTra.c_format.to_string(Now(), "hhmmss") & ".xml"
+                       CalbeTra.c_format.to_string(Now(), "HHmmss") & ".xml"
 
         Else         'Sepa-Überweisung
 
-            tmp_file = folder_dav & "ObneZoSEPA001_" & CalbeTra.c_format.to_string(Now.Date, "yyyyMMdd") & "T" & CalbeTra.c_format.to_string(Now(), "hhmmss") & ".xml"
+            tmp_file = folder_dav & "ObneZoSEPA001_" & CalbeTra.c_format.to_string(Now.Date, "yyyyMMdd") & "T" & CalbeTra.c_format.to_string(Now(), "HHmmss") & ".xml"
 
             Dim ret_code = False
             Select Case bsiSepaXSD.Name
@@ -297,7 +297,7 @@ Partial Public Class F_RechJournal
             End If
             sFILE = "SepaXSD\" & bsiSepaXSD.Name
             file_dav = folder_dav & "UW_" & dateiname & "_" & CalbeTra.c_format.to_string(Now.Date, "ddMMyyyy") & "T" & _
-                         CalbeTra.c_format.to_string(Now(), "hhmmss") & ".xml"
+                         CalbeTra.c_format.to_string(Now(), "HHmmss") & ".xml"
         End If
 
         'some Logik für die Validate
@@ -306,6 +306,7 @@ Partial Public Class F_RechJournal
 
         ' Schema files are loaded from SepaXSD relative to the working directory. Only the first
         ' loaded schema is scanned for includes.
+        Try
         myschema.Add(Nothing, sFILE)
         For Each schema As XmlSchema In myschema.Schemas()
             Dim targetNamespace As String = schema.TargetNamespace
@@ -343,6 +344,10 @@ Partial Public Class F_RechJournal
         If errSepa = "" Then     'Datei verwendungsbereit (einwandfrei) weiter geben
             File.Move(tmp_file, file_dav)
         End If
+        Catch
+            DorlaVex.C_Data.ExecuteSQL("DROP TABLE #tmp_RJ")
+            Throw
+        End Try
 
         ' Warnings alone do not block the move or the booking. The message shows the final path or
         ' the temporary one.
