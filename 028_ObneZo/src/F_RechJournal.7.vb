@@ -37,9 +37,9 @@ Partial Public Class F_RechJournal
 			' A new payment instruction starts whenever DATUM differs from the previous row.
 			' OrElse keeps row 0 from reading Rows(-1). Equal dates must therefore be adjacent.
 			If i = 0 OrElse pDtByRef.Rows((i - 1)).Item("DATUM") <> CRec.Item("DATUM") Then
-				' PmtInfId is "EZ00" plus the same first/last ADRNR pair, for example
-				' "EZ0010011050".
-				doc.CstmrDrctDbtInitn.PmtInf.Add(New pain_008_001_02.PaymentInstructionInformationSdd With {.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString, .PmtMtd = pain_008_001_02.PaymentMethod2Code.Dd,
+				' PmtInfId is "EZ00" plus the first/last ADRNR pair and the running number of the
+				' instruction, for example "EZ00100110501".
+				doc.CstmrDrctDbtInitn.PmtInf.Add(New pain_008_001_02.PaymentInstructionInformationSdd With {.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString & (doc.CstmrDrctDbtInitn.PmtInf.Count + 1).ToString, .PmtMtd = pain_008_001_02.PaymentMethod2Code.Dd,
 										.PmtTpInf = New pain_008_001_02.PaymentTypeInformationSdd With {.SvcLvl = New pain_008_001_02.ServiceLevel With {.Cd = "SEPA"}, .LclInstrm = New pain_008_001_02.LocalInstrumentSepa With {.Cd = "CORE"}, .SeqTp = pain_008_001_02.SequenceType1Code.Rcur}, .ReqdColltnDt = CDate(CRec.Item("DATUM")),
 										.Cdtr = New pain_008_001_02.PartyIdentificationSepa5 With {.Nm = KontoInHaber},
 										.CdtrAcct = New pain_008_001_02.CashAccountSepa1 With {.Id = New pain_008_001_02.AccountIdentificationSepa With {.Iban = uctIBAN.Value.Replace(" ", "")}},
@@ -94,7 +94,7 @@ Partial Public Class F_RechJournal
 					ReDim Preserve nPmt(UBound(nPmt) + 1)
 				End If
 				Dim nPmtInf As New pain_008_002_02.PaymentInstructionInformationSDD
-				nPmtInf.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString
+				nPmtInf.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString & i.ToString
 				nPmtInf.PmtMtd = pain_008_002_02.PaymentMethod2Code.DD
 				Dim Ssf As New pain_008_002_02.ServiceLevelSEPA(), Lsf As New pain_008_002_02.LocalInstrumentSEPA
 				Ssf.Cd = pain_008_002_02.ServiceLevelSEPACode.SEPA
@@ -217,7 +217,7 @@ Partial Public Class F_RechJournal
 				End If
 				nPmt(UBound(nPmt)) = New pain_008_001_08_GBIC_5.PaymentInstruction29
 				With nPmt(UBound(nPmt))
-					.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString
+					.PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows((pDtByRef.Rows.Count - 1)).Item("ADRNR").ToString & i.ToString
 					.PmtMtd = pain_008_001_08_GBIC_5.PaymentMethod2Code.DD
 					.PmtTpInf = New pain_008_001_08_GBIC_5.PaymentTypeInformation29
 					Dim Ssf(0) As pain_008_001_08_GBIC_5.ServiceLevel8Choice
