@@ -45,9 +45,9 @@ Partial Public Class F_RechJournal
                         ReDim Preserve pmtinf(UBound(pmtinf) + 1)
                     End If
                     pmtinf(UBound(pmtinf)) = New pain_008_001_02_GBIC_3.PaymentInstructionInformationSDD
-                    ' Built from the whole table's first and last ADRNR, not the block's, so every
-                    ' block here gets the same id, e.g. "EZ0010011042".
-                    pmtinf(UBound(pmtinf)).PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString
+                    ' Built from the whole table's first and last ADRNR plus the row index that
+                    ' opens the block, so each block gets its own id, e.g. "EZ00100110420".
+                    pmtinf(UBound(pmtinf)).PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString & i.ToString
                     pmtinf(UBound(pmtinf)).PmtMtd = pain_008_001_02_GBIC_3.PaymentMethod2Code.DD
                     pmtinf(UBound(pmtinf)).ReqdColltnDt = CDate(.Item("DATUM"))
                     pmtinf(UBound(pmtinf)).Cdtr = New pain_008_001_02_GBIC_3.PartyIdentificationSEPA5 With {.Nm = KontoInHaber}
@@ -158,7 +158,7 @@ Partial Public Class F_RechJournal
                 If i = 0 OrElse pDtByRef.Rows(i - 1).Item("DATUM") <> .Item("DATUM") Then 'neuer Block
                     'Tabelleneinträge zufügen
                     myDocument.CstmrDrctDbtInitn.PmtInf.Add(New pain_008_001_08.PaymentInstruction29 With {
-                        .PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString,
+                        .PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString & i.ToString,
                         .PmtMtd = pain_008_001_08.PaymentMethod2Code.Dd,
                         .PmtTpInf = New pain_008_001_08.PaymentTypeInformation29 With {
                             .SvcLvl = New Collection(Of pain_008_001_08.ServiceLevel8Choice) From {New pain_008_001_08.ServiceLevel8Choice With {.Cd = "SEPA"}},
@@ -184,7 +184,7 @@ Partial Public Class F_RechJournal
 
                 ' Adds to the most recently opened block, which matches this row's DATUM only
                 ' because rows are sorted. With AmdmntIndSpecified on, AmdmntInd is written with
-                ' its default value. The creditor ID is carried as UltmtCdtr private
+                ' its default value. The creditor ID is carried as CdtrSchmeId private
                 ' identification.
                 myDocument.CstmrDrctDbtInitn.PmtInf.Last.DrctDbtTxInf.Add(New pain_008_001_08.DirectDebitTransactionInformation23 With {
                     .PmtId = New pain_008_001_08.PaymentIdentification6 With {.EndToEndId = pDtByRef.Rows(i).Item("ADRNR").ToString},
@@ -196,12 +196,12 @@ Partial Public Class F_RechJournal
                             .MndtId = pDtByRef.Rows(i).Item("ADRNR").ToString,
                             .DtOfSgntr = Now.Date,
                             .AmdmntIndSpecified = True
-                        }
-                    },
-                    .UltmtCdtr = New pain_008_001_08.PartyIdentification135 With {
-                        .Id = New pain_008_001_08.Party38Choice With {
-                            .PrvtId = New pain_008_001_08.PersonIdentification13 With {
-                                .Othr = New Collection(Of pain_008_001_08.GenericPersonIdentification1) From {New pain_008_001_08.GenericPersonIdentification1 With {.Id = uctGlaubigerID.Value}}
+                        },
+                        .CdtrSchmeId = New pain_008_001_08.PartyIdentification135 With {
+                            .Id = New pain_008_001_08.Party38Choice With {
+                                .PrvtId = New pain_008_001_08.PersonIdentification13 With {
+                                    .Othr = New Collection(Of pain_008_001_08.GenericPersonIdentification1) From {New pain_008_001_08.GenericPersonIdentification1 With {.Id = uctGlaubigerID.Value, .SchmeNm = New pain_008_001_08.PersonIdentificationSchemeName1Choice With {.Prtry = "SEPA"}}}
+                                }
                             }
                         }
                     },
@@ -261,7 +261,7 @@ Partial Public Class F_RechJournal
                 If i = 0 OrElse pDtByRef.Rows(i - 1).Item("DATUM") <> .Item("DATUM") Then 'neuer Block
                     'Tabelleneinträge zufügen
                     myDocument.CstmrCdtTrfInitn.PmtInf.Add(New pain_001_001_03_003.PaymentInstructionInformation3 With {
-                        .PmtInfId = "D00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString,
+                        .PmtInfId = "D00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString & i.ToString,
                         .PmtMtd = pain_001_001_03_003.PaymentMethod3Code.Trf,
                         .PmtTpInf = New pain_001_001_03_003.PaymentTypeInformation19 With {.SvcLvl = New pain_001_001_03_003.ServiceLevel8Choice With {.Cd = "SEPA"}},
                         .ReqdExctnDt = CDate(If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, pDtByRef.Rows(i).Item("DATUM"))),
