@@ -118,7 +118,7 @@ Partial Public Class F_Rech_Abschlag
     Private Sub valid_All(sender As Object, e As System.ComponentModel.CancelEventArgs)
         Select Case sender.parent.mainView.focusedcolumn.FieldName
             Case "WERT"
-                If gvMain.GetRowCellValue(gvMain.FocusedRowHandle, "WERT_TYP").ToString = "" Or sender.editvalue Is Nothing Then
+                If gvMain.GetRowCellValue(gvMain.FocusedRowHandle, "WERT_TYP").ToString = "" Or sender.editvalue Is Nothing OrElse sender.editvalue.ToString = "" Then
                     gvMain.SetRowCellValue(gvMain.FocusedRowHandle, "PREIS", DBNull.Value)
                 ElseIf gvMain.GetRowCellValue(gvMain.FocusedRowHandle, "WERT_TYP").ToString = "1" Then
                     gvMain.SetRowCellValue(gvMain.FocusedRowHandle, "PREIS", sender.editvalue)
