@@ -122,7 +122,7 @@ Partial Public Class F_Rech_AutomAbrech
                 " FROM HAB" &
                 " INNER JOIN #AUTOMAT_ABRECH ON #AUTOMAT_ABRECH.ID = HAB.ID" &
                 " INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_HAB = HAB.ID" &
-                " INNER JOIN RECH_KOPF ON RECH_KOPF.ID = RECH_HOLZ_HAB.ID_RECH_KOPF AND RECH_KOPF.ID_T_KAT_ADRESS IN (" & strItemID & ")" &
+                " INNER JOIN RECH_KOPF ON RECH_KOPF.ID = RECH_HOLZ_HAB.ID_RECH_KOPF AND RECH_KOPF.ID_T_KAT_ADRESS IN (" & IIf(strItemID = "", "NULL", strItemID) & ")" &
                 " INNER JOIN T_KAT_ADRESS ON T_KAT_ADRESS.ID = RECH_KOPF.ID_T_KAT_ADRESS" &
                 " LEFT JOIN HAB_KOPF_KAT_ADRESS_HABART ON HAB_KOPF_KAT_ADRESS_HABART.ID_HAB_KOPF = HAB.ID_HAB_KOPF AND HAB_KOPF_KAT_ADRESS_HABART.ID_T_KAT_ADRESS = RECH_KOPF.ID_T_KAT_ADRESS" &
                 " LEFT JOIN ADR ON ADR.ID = RECH_KOPF.ID_ADR_KU" &
@@ -199,7 +199,7 @@ Partial Public Class F_Rech_AutomAbrech
                     Case "AUSWAHL"
                         .Columns(intCol).Caption = ColString.Item("327")
                         .Columns(intCol).OptionsColumn.AllowShowHide = False
-                        C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
+                        .Columns(intCol).ColumnEdit = C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
                     Case "NUMMER"
                         .Columns(intCol).Caption = ColString.Item("2013")
                     Case "DATUM_RECH"
@@ -231,10 +231,10 @@ Partial Public Class F_Rech_AutomAbrech
                         .Columns(intCol).Caption = ColString.Item("576")
                     Case "GESPERRT"
                         .Columns(intCol).Caption = ColString.Item("789")
-                        C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
+                        .Columns(intCol).ColumnEdit = C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
                     Case "ABGESCHLOSSEN"
                         .Columns(intCol).Caption = ColString.Item("791")
-                        C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
+                        .Columns(intCol).ColumnEdit = C_GridDX.FormatColChc(gcMain.DataSource.columns(intCol).DataType)
                     Case "BEMERKUNG_INTERN"
                         .Columns(intCol).Caption = ColString.Item("707")
 
