@@ -279,6 +279,7 @@ Partial Public Class F_Rech_AutomAbrech
 
             If bolAngelegt Then
                 WaitCursor.Show(Me)
+                refreshTreeview(idKatAdr)
                 RefreshGrid()
                 bolChange = True
                 WaitCursor.Close()
