@@ -107,6 +107,7 @@ Partial Public Class F_Rech_AutomAbrech
       RefreshGrid()
       bolChange = True
     End If
+    fCustomDialog.Dispose()
 
   End Sub
 
@@ -392,8 +393,8 @@ Partial Public Class F_Rech_AutomAbrech
 
         'Standartdruck
         Dim bl As Boolean = False
-        ' For a single invoice that is not yet enabled, printing is enabled, but bl stays False,
-        ' so it is neither finalized nor printed in this run.
+        ' For a single invoice that fails the print check, the check runs again to show its
+        ' message; bl stays False, so the invoice is neither finalized nor printed.
         If al.Count = 1 Then
           If C_Rech.EnableDruck(ID, False) = False Then
             C_Rech.EnableDruck(ID, True)  'Implizit
