@@ -254,6 +254,7 @@ Partial Public Class F_Rech_KLR
         uchProjekt.Value = ""
         uchErloesGruppe.Value = ""
         uchBetriebsNr.Value = ""
+        uchErlosArt.Value = ""
 
         ucnKostenArt.Value = ""
         ucnErlos.Value = ""
@@ -263,6 +264,7 @@ Partial Public Class F_Rech_KLR
         uchME.ValueID = ""
         uchME.Value = ""
         uchME.ValueLong = ""
+        ucrBemerkungKLR.Value = ""
 
 
         uchAuftrag_Kopf.Focus()
