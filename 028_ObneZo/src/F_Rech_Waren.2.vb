@@ -290,10 +290,10 @@ Partial Public Class F_Rech_Waren
 
         bbiLoschen.Enabled = Not bolReadonly And pValue And gvRechWaren.FocusedRowHandle >= 0 And Not btsiEdit.Checked
 
-        btsiEdit.Enabled = Not bolReadonly And pValue And Not IsDBNull(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID"))
+        btsiEdit.Enabled = Not bolReadonly And pValue And Convert.ToString(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID")) <> ""
 
-        bbiUp.Enabled = Not bolReadonly And pValue And Not IsDBNull(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID")) And Not btsiEdit.Checked
-        bbiDown.Enabled = Not bolReadonly And pValue And Not IsDBNull(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID")) And Not btsiEdit.Checked
+        bbiUp.Enabled = Not bolReadonly And pValue And Convert.ToString(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID")) <> "" And Not btsiEdit.Checked
+        bbiDown.Enabled = Not bolReadonly And pValue And Convert.ToString(gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID")) <> "" And Not btsiEdit.Checked
 
         bbiAuftragProjekt.Enabled = Not bolReadonly And pValue And strTable = "RECH_KOPF" And Not btsiEdit.Checked
         bbiForderung.Enabled = Not bolReadonly And pValue And strTable = "RECH_KOPF" And Not btsiEdit.Checked
