@@ -410,6 +410,8 @@ Partial Public Class F_Rech_Waren
             uchKonto.ValueID = ""
             uchKonto.Value = ""
             uchKonto.ValueLong = ""
+            uchProjekt.Value = ""
+            uchBetriebsNr.Value = ""
             uchKostenTraeger.ValueID = ""
             uchKostenTraeger.Value = ""
             uchKostenTraeger.ValueLong = ""
