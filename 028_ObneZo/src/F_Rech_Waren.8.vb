@@ -119,13 +119,14 @@ Partial Public Class F_Rech_Waren
         ' IdKopf2 stays 0 when no row is focused or its order cell is empty.
         If gvRechWaren.FocusedRowHandle >= 0 Then IdKopf2 = CInt("0" & gvRechWaren.GetRowCellValue(gvRechWaren.FocusedRowHandle, "ID_AUFTRAG_KOPF"))
 
-        Dim frmsptag As New F_Rech_Waren_Auftrag
-        ' The grid reload and button enabling happen only when AuftragToWaren reports success.
-        If C_Rech.AuftragToWaren(frmsptag.Run(IdKopf, IdKopf2), IdKopf) Then
-            RefreshGrid(0)
-            bolRun = True
-            EnableButtons(True)
-        End If
+        Using frmsptag As New F_Rech_Waren_Auftrag
+            ' The grid reload and button enabling happen only when AuftragToWaren reports success.
+            If C_Rech.AuftragToWaren(frmsptag.Run(IdKopf, IdKopf2), IdKopf) Then
+                RefreshGrid(0)
+                bolRun = True
+                EnableButtons(True)
+            End If
+        End Using
     End Sub
 
     Private Sub uchAuftrag_Kopf_ValueDataSource() Handles uchAuftrag_Kopf.ValueDataSource
