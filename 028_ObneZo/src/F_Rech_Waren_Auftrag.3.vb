@@ -214,7 +214,7 @@ Partial Public Class F_Rech_Waren_Auftrag
                 INode1 = myList.Count - 1
             End If
             ' Column 1 is WK, and a change starts a new article node under the current kind.
-            If ii = 0 OrElse Dat.Rows(ii - 1).Item(1).ToString <> Dat.Rows(ii).Item(1).ToString Then
+            If ii = 0 OrElse Dat.Rows(ii - 1).Item(0).ToString <> Dat.Rows(ii).Item(0).ToString OrElse Dat.Rows(ii - 1).Item(1).ToString <> Dat.Rows(ii).Item(1).ToString Then
                 RSID += 1
                 RSIDTyp = RSID
                 Dim Typ = Dat.Rows(ii).Item("TYP")
