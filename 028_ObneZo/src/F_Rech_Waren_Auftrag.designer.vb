@@ -863,7 +863,7 @@ Partial Class F_Rech_Waren_Auftrag
         Me.TreeListColumn10.Caption = "Auftrag$"
         Me.TreeListColumn10.FieldName = "AUFTRAG"
         Me.TreeListColumn10.Name = "TreeListColumn10"
-        Me.TreeListColumn10.UnboundDataType = GetType(System.TimeSpan)
+        Me.TreeListColumn10.UnboundDataType = GetType(System.Void)
         Me.TreeListColumn10.Visible = True
         Me.TreeListColumn10.VisibleIndex = 9
         '
