@@ -24,22 +24,26 @@ Partial Public Class F_RibbCustAddon
                 liImage = DevExpress.XtraEditors.Controls.SvgImageBinaryConverter.ConvertToByteArray(DevExpress.Utils.Svg.SvgBitmap.FromFile(ofdImage.FileName).SvgImage, True)
                 pPeImg.EditValue = liImage
             Else
-                Dim lvImgOriginal As System.Drawing.Image
+                Dim lvImgOriginal As System.Drawing.Image = Nothing
                 Dim lvStream As New System.IO.FileStream(ofdImage.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-                lvImgOriginal = Bitmap.FromStream(lvStream)
-                lvStream.Close()
+                Try
+                    lvImgOriginal = Bitmap.FromStream(lvStream)
 
-                ' Test auf Bildgroesse
-                If Not (lvImgOriginal.Width = pImgSize) Or Not (lvImgOriginal.Height = pImgSize) Then
-                    C_MssgBox.Meldung("FE-G1-04{" & lvImgOriginal.Width & "}{" & lvImgOriginal.Height & "}", ucMssgBoxTyp.ERR, "", "")
-                    pPeImg.EditValue = Nothing
-                    Return
-                End If
+                    ' Test auf Bildgroesse
+                    If Not (lvImgOriginal.Width = pImgSize) Or Not (lvImgOriginal.Height = pImgSize) Then
+                        C_MssgBox.Meldung("FE-G1-04{" & lvImgOriginal.Width & "}{" & lvImgOriginal.Height & "}", ucMssgBoxTyp.ERR, "", "")
+                        pPeImg.EditValue = Nothing
+                        Return
+                    End If
 
-                ' RawFormat keeps the file's own format in the stored bytes.
-                liImage = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(lvImgOriginal, lvImgOriginal.RawFormat)
-                pPeImg.EditValue = liImage
+                    ' RawFormat keeps the file's own format in the stored bytes.
+                    liImage = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(lvImgOriginal, lvImgOriginal.RawFormat)
+                    pPeImg.EditValue = liImage
+                Finally
+                    If lvImgOriginal IsNot Nothing Then lvImgOriginal.Dispose()
+                    lvStream.Close()
+                End Try
             End If
         End If
     End Sub
@@ -204,6 +208,7 @@ Partial Public Class F_RibbCustAddon
                         Catch ex As Exception
                             C_MssgBox.Meldung("FE-GL-34{" & C_CONST.C_STR_DLM_CRLF & ex.Message & "}", ucMssgBoxTyp.ERR, "", "")
                             C_Data.Rollback()
+                            lvAllOK = False
                         End Try
                     Next
                 End If
@@ -241,9 +246,9 @@ Partial Public Class F_RibbCustAddon
 
             If liPosition > 0 Then
                 tbParameter.Text = tbParameter.Text.Insert(liPosition, lsText)
-                ' The caret goes one past the inserted text: inserting 2 characters at 3 sets it
-                ' to 6.
-                tbParameter.SelectionStart = Len(lsText) + liPosition + 1
+                ' The caret goes right after the inserted text: inserting 2 characters at 3 sets it
+                ' to 5.
+                tbParameter.SelectionStart = Len(lsText) + liPosition
             Else
                 tbParameter.Text &= " " & lsText
                 tbParameter.SelectionStart = Len(tbParameter.Text) + 1
