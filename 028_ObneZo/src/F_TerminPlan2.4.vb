@@ -68,15 +68,15 @@ Partial Public Class F_TerminPlan2
         Return FromHsv(hue, 0.35F, 0.92F)
     End Function
     Public Function FromHsv(h As Single, s As Single, v As Single) As Color
-        Dim c As Integer = CInt(v * 255)
+        Dim c As Integer = CInt(v * s * 255)
         Dim x As Integer = CInt(c * (1 - Math.Abs((h / 60) Mod 2 - 1)))
         Dim m As Integer = CInt(v * 255 - c)
 
         Dim r, g, b As Integer
 
-        ' With h = 5 and v = 0.92, c is 235 and x is 20. The sector is 0, giving red 235, green
-        ' 20, blue 0.
-        Select Case CInt(h / 60) Mod 6
+        ' With h = 5, s = 0.35 and v = 0.92, c is 82, x is 7 and m is 153. The sector is 0,
+        ' giving red 235, green 160, blue 153.
+        Select Case CInt(Math.Floor(h / 60)) Mod 6
             Case 0 : r = c : g = x : b = 0
             Case 1 : r = x : g = c : b = 0
             Case 2 : r = 0 : g = c : b = x
