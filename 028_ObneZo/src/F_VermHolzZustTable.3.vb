@@ -151,6 +151,7 @@ Partial Public Class F_VermHolzZustTable
                 gvIZ.Tag = strTag
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
         If C_XML.IniXmlConfigGridKey("FilterDisplayStyle", C_SharedData.IniFilePath) = "Visual" Then
             gvIZ.OptionsView.FilterCriteriaDisplayStyle = DevExpress.XtraEditors.FilterCriteriaDisplayStyle.Visual
