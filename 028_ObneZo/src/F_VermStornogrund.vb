@@ -76,7 +76,7 @@ Public Class F_VermStornogrund
                 alIdsKopf.Add(a(i))
             Next
 
-            Dim formKopf As New DevExpress.XtraEditors.XtraForm With {.StartPosition = Windows.Forms.FormStartPosition.CenterScreen,
+            Using formKopf As New DevExpress.XtraEditors.XtraForm With {.StartPosition = Windows.Forms.FormStartPosition.CenterScreen,
                                                                       .FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable,
                                                                       .Icon = Me.Icon,
                                                                       .MinimizeBox = False,
@@ -104,6 +104,7 @@ Public Class F_VermStornogrund
             ' Callers receive the RECH_KOPF update first, then the RECH_FREE update.
             alPar.Add(ucKopf.UpdStornoRECH_KOPF)
             alPar.Add(ucKopf.UpdStornoRECH_FREE)
+            End Using
         End If
         ' An empty reason is stored as NULL; single quotes are doubled for the SQL literal.
         C_Data.ExecuteSQL("UPDATE RECH_KOPF SET BEMERKUNG_STORNO =" & If(ucrBemerkungStorno.Value = "", "NULL", "'" & Replace(ucrBemerkungStorno.Value, "'", "''") & "'") & " WHERE ID IN (0" & NurIdListe(IDs_KOPF) & ")")
