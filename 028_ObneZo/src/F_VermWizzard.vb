@@ -123,9 +123,13 @@ Public Class F_VermWizzard
         End If
 
 
-        ' Header buttons are only rebuilt when a page is added, so after Back or Next between
-        ' existing pages they stay empty.
-        gcMain.CustomHeaderButtons.Clear()
+        ' Header buttons are rebuilt for the current page, so after Back or Next between
+        ' existing pages they match that page.
+        If selectedControl IsNot Nothing Then
+            AddButons(selectedControl)
+        Else
+            gcMain.CustomHeaderButtons.Clear()
+        End If
 
         nbBack.Visible = (nfWizzard.SelectedPageIndex > 0)
 
@@ -290,7 +294,7 @@ Public Class F_VermWizzard
             For i = 0 To nfWizzard.Pages.Count - 1
                 Dim h As String = nfWizzard.Pages(i).Caption
                 If h = "" Then
-                    h = CType(CType(nfWizzard.Pages.Item(i), NavigationPage).Controls.Item(0), BaseWizzardPage).Caption
+                    h = GetControlByPage(CType(nfWizzard.Pages.Item(i), NavigationPage)).Caption
                 End If
 
                 If i = nfWizzard.SelectedPageIndex Then
