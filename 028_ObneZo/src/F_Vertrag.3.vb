@@ -68,8 +68,10 @@ Partial Public Class F_Vertrag
 
         'Rahmenvertrag? Der nicht enthaltene Vertrag muss disabled werden
         Dim dt = Table("SELECT ISNULL(ACL_EMPTY,0) AS ACL_EMPTY,IST_RAHMENVERTRAG,ID_ACL_ORG FROM VERTRAG_KOPF WHERE VERTRAG_KOPF.ID = " & IdVertragKopf)
-        bciAlleACL.Checked = dt.Rows(0)("ACL_EMPTY") <> 0
-        bciRahmenVertrag.Checked = CBool(dt.Rows(0)("IST_RAHMENVERTRAG"))
+        If dt.Rows.Count > 0 Then
+            bciAlleACL.Checked = dt.Rows(0)("ACL_EMPTY") <> 0
+            bciRahmenVertrag.Checked = CBool(dt.Rows(0)("IST_RAHMENVERTRAG"))
+        End If
 
         ' Tag becomes "DISABLE" only for a framework contract whose owning ACL differs from the
         ' current user's ACL when the user also lacks the RAHMENVERTRAG flag. Every other path
@@ -128,16 +130,20 @@ Partial Public Class F_Vertrag
         'Boxen füllen
         Dim bciTrash As New BarButtonItem With {.Tag = ""}
         bciTrash.Caption = ColString("4070")
-        bciTrash.Enabled = (bolReadOnly Or bciGesperrt.Checked) Or bciRahmenVertrag.Tag = "DISABLE"
+        bciTrash.Enabled = Not ((bolReadOnly Or bciGesperrt.Checked) Or bciRahmenVertrag.Tag = "DISABLE")
         bciTrash.ImageOptions.ImageKey = "actions_trash"
-        docZUSTEXT_RTF1.CustomHeaderButtons.Add(c_docManager.newCustomHeaderBtn(bciTrash, "CLEAR_RTF1"))
+        Dim btnClear1 = c_docManager.newCustomHeaderBtn(bciTrash, "CLEAR_RTF1")
+        btnClear1.Enabled = bciTrash.Enabled
+        docZUSTEXT_RTF1.CustomHeaderButtons.Add(btnClear1)
         AddHandler docZUSTEXT_RTF1.CustomButtonClick, AddressOf CustomButtonClick
 
         Dim bciTrash2 As New BarButtonItem With {.Tag = ""}
         bciTrash2.Caption = ColString("4070")
-        bciTrash2.Enabled = (bolReadOnly Or bciGesperrt.Checked) Or bciRahmenVertrag.Tag = "DISABLE"
+        bciTrash2.Enabled = Not ((bolReadOnly Or bciGesperrt.Checked) Or bciRahmenVertrag.Tag = "DISABLE")
         bciTrash2.ImageOptions.ImageKey = "actions_trash"
-        docZUSTEXT_RTF2.CustomHeaderButtons.Add(c_docManager.newCustomHeaderBtn(bciTrash2, "CLEAR_RTF2"))
+        Dim btnClear2 = c_docManager.newCustomHeaderBtn(bciTrash2, "CLEAR_RTF2")
+        btnClear2.Enabled = bciTrash2.Enabled
+        docZUSTEXT_RTF2.CustomHeaderButtons.Add(btnClear2)
         AddHandler docZUSTEXT_RTF2.CustomButtonClick, AddressOf CustomButtonClick
 
         ' The assigned-items panel appears only when the INCOTERM_MATRIX setting is on and the
