@@ -31,9 +31,9 @@ Partial Public Class F_Vertrag
         ElseIf usSus.bolChange Then
             RefreshBci()
             EnableButtons()
-            ' After a save, the small info panel reloads with the same read-only flag the form
-            ' holds.
-            DirectCast(DirectCast(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document).Control, ucVertragAbschlag_info).Run(IdVertragKopf, bolReadOnly)
+            ' After a save, the small info panel reloads read-only when the form is read-only, the
+            ' contract is locked, or the framework contract is disabled.
+            DirectCast(DirectCast(sender, DevExpress.XtraBars.Docking2010.Views.Widget.Document).Control, ucVertragAbschlag_info).Run(IdVertragKopf, bolReadOnly Or bciGesperrt.Checked Or bciRahmenVertrag.Tag = "DISABLE")
             bolChange = True
         ElseIf IdVertragKopf = 0 Then
             Close()
@@ -331,9 +331,9 @@ Partial Public Class F_Vertrag
 
                     If System.IO.File.Exists(strPath) Then System.IO.File.Delete(strPath)
 
-                    Dim oFileStream As System.IO.FileStream = New System.IO.FileStream(strPath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-                    oFileStream.Write(bytData, 0, bytData.Length)
-                    oFileStream.Close()
+                    Using oFileStream As System.IO.FileStream = New System.IO.FileStream(strPath, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                        oFileStream.Write(bytData, 0, bytData.Length)
+                    End Using
                     ' On success strDokument holds the full temp path. If writing fails it keeps
                     ' the bare stored file name.
                     strDokument = strPath
