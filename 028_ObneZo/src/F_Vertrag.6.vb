@@ -400,7 +400,7 @@ Partial Public Class F_Vertrag
             End Try
         End If
 
-        Using report As DevExpress.XtraReports.UI.XtraReport = c_vertrag.GenerateReport(IdVertragKopf, pRepTemplatePath)
+        Using report As DevExpress.XtraReports.UI.XtraReport = c_vertrag.GenerateReport(pIdVertragKopf, pRepTemplatePath)
             If report Is Nothing Then Return ""
 
             report.ExportToPdf(temppath & fname, C_PrintXtra.AddPdfDocumentDescription(vrgBez, "Vertrag", C_SharedData.User_Lang, C_Optionen.GetNumber("PDFQUALITY")))
