@@ -115,9 +115,9 @@ Partial Public Class F_Vertrag
     Private Sub RefreshBci()
 
         Dim dTab = C_Data.Table("SELECT DATUM_GESPERRT, DATUM_FREIGABE, DATUM_ABGESCHLOSSEN, VERTRAG_KOPF.UNTERSCHRIFT,VERTRAG_KOPF.UNTERSCHRIFT_2 FROM VERTRAG_KOPF WHERE VERTRAG_KOPF.ID = " & IdVertragKopf)
-        bciGesperrt.Checked = Not (IsDBNull(dTab.Rows(0)("DATUM_GESPERRT")))
-        bciFreigaben.Checked = Not (IsDBNull(dTab.Rows(0)("DATUM_FREIGABE")))
-        bciAbgeschlossen.Checked = Not (IsDBNull(dTab.Rows(0)("DATUM_ABGESCHLOSSEN")))
+        bciGesperrt.Checked = (dTab.Rows.Count > 0 AndAlso Not (IsDBNull(dTab.Rows(0)("DATUM_GESPERRT"))))
+        bciFreigaben.Checked = (dTab.Rows.Count > 0 AndAlso Not (IsDBNull(dTab.Rows(0)("DATUM_FREIGABE"))))
+        bciAbgeschlossen.Checked = (dTab.Rows.Count > 0 AndAlso Not (IsDBNull(dTab.Rows(0)("DATUM_ABGESCHLOSSEN"))))
         ' A signature counts only when it is longer than 3 bytes. Null or shorter values leave the
         ' box unchecked.
         bciUnterschrift.Checked = (dTab.Rows.Count > 0 AndAlso Not (IsDBNull(dTab.Rows(0)("UNTERSCHRIFT"))) AndAlso CType(dTab.Rows(0)("UNTERSCHRIFT"), Byte()).Length > 3)
