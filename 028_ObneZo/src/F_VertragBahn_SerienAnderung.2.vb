@@ -21,8 +21,8 @@ Partial Public Class F_VertragBahn_SerienAnderung
     End Property
 
     ''' <summary>
-    ''' Shows the dialog modally and returns only after it closes. The result is True when a price
-    ''' or field update was run. _SelectedIDs is a comma-separated list of VERTRAG_PREIS_BAHN IDs
+    ''' Shows the dialog modally and returns only after it closes. The result is True when a price,
+    ''' field or description update was run. _SelectedIDs is a comma-separated list of VERTRAG_PREIS_BAHN IDs
     ''' and is written back after the dialog closes.
     ''' </summary>
     Public Function Run(ByRef _SelectedIDs As String) As Boolean
@@ -128,9 +128,9 @@ Partial Public Class F_VertragBahn_SerienAnderung
 
         'Bezeichnung aktualisieren
         If bciBeziechAktualisieren.Checked Then
-            ' Regenerating descriptions does not set bolChange. If only this option is used, the
-            ' descriptions are written but the "nothing changed" message appears and the dialog
-            ' stays open.
+            ' Regenerating descriptions counts as a change, so the dialog closes and Run
+            ' returns True.
+            bolChange = True
             For I As Integer = Vertrag_ID.GetLowerBound(0) To Vertrag_ID.GetUpperBound(0)
                 Dim Bezeichnung As String = AutoGenerateBezeichnung(Vertrag_ID(I))
                 ' An empty generated description keeps the stored one. Single quotes are doubled
