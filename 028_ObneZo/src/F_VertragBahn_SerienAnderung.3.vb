@@ -34,7 +34,7 @@ Partial Public Class F_VertragBahn_SerienAnderung
             If bciBeziechAktualisieren.Checked Then
                 tmp_Bezeichnung = AutoGenerateBezeichnung(arSelectIDs(i))
             Else
-                tmp_Bezeichnung = Replace(dtKopiere.Rows(0).Item("BEZEICHNUNG").ToString, "'", "''")
+                tmp_Bezeichnung = dtKopiere.Rows(0).Item("BEZEICHNUNG").ToString
             End If
 
             Dim tmp_NewID As Integer
