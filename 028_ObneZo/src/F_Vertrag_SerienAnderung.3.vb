@@ -160,6 +160,7 @@ Partial Public Class F_Vertrag_SerienAnderung
                 Next
             End If
             If bciBeziechAktualisieren.Checked Then
+                bolChange = True
                 For Each StrID As String In arrIDs
 
                     ExecuteSQL("UPDATE " & If(bolIstMenge, "VERTRAG_MENGEN", "VERTRAG_PREIS") & " SET BEZEICHNUNG = '" & Replace(AutoGenerateBezeichnung(CInt(StrID)), "'", "''") & "' WHERE ID = " & StrID)
