@@ -226,9 +226,13 @@ Partial Public Class F_Zeiterfassung
 
 
         For i As Integer = 0 To ccArbeitsZeit.SelectedRanges.Count - 1
-            ' Each selected range adds the day number of its StartDate. Ranges starting on the 3rd
-            ' and the 17th give "3,17".
-            Tage = Tage & IIf(Tage = "", "", ",") & ccArbeitsZeit.SelectedRanges(i).StartDate.Day
+            ' Each selected range adds the day number of every day it covers. Single days on the
+            ' 3rd and the 17th give "3,17".
+            Dim Tag As Date = ccArbeitsZeit.SelectedRanges(i).StartDate.Date
+            Do
+                Tage = Tage & IIf(Tage = "", "", ",") & Tag.Day
+                Tag = Tag.AddDays(1)
+            Loop While Tag < ccArbeitsZeit.SelectedRanges(i).EndDate
         Next
 
 
