@@ -359,7 +359,7 @@ Partial Public Class F_Zeiterfassung
 
     Private Sub uchWarenkatalog_ValueDataSource() Handles uchWarenkatalog.ValueDataSource
         ' Only permitted catalog items attached to the order are offered.
-        Dim strSQL As String = " SELECT WARENKATALOG.ID,WARENKATALOG.NUMMER,WARENKATALOG.LANG FROM WARENKATALOG WHERE ISNULL(WARENKATALOG.UNZULASSIG, 0) = 0 AND WARENKATALOG.ID IN (SELECT ID_WARENKATALOG_NUR_INFO FROM AUFTRAG_WAREN WHERE ID_AUFTRAG_KOPF = " & uchAuftrag_Kopf.ValueID & ")"
+        Dim strSQL As String = " SELECT WARENKATALOG.ID,WARENKATALOG.NUMMER,WARENKATALOG.LANG FROM WARENKATALOG WHERE ISNULL(WARENKATALOG.UNZULASSIG, 0) = 0 AND WARENKATALOG.ID IN (SELECT ID_WARENKATALOG_NUR_INFO FROM AUFTRAG_WAREN WHERE ID_AUFTRAG_KOPF = 0" & uchAuftrag_Kopf.ValueID & ")"
         LanviVo.C_Comm.uchSQL(uchWarenkatalog, strSQL)
     End Sub
 
