@@ -293,6 +293,8 @@ Partial Public Class F_ZugriffsRechteN
                 uccS0_ValueChanged()
 
         End Select
+        ' Where a rule set the cell back (read on the address table), the edit is discarded.
+        If CBool(tlZugriffs.FocusedNode.Item(e.Column.FieldName)) <> CBool(e.Value) Then tlZugriffs.HideEditor()
     End Sub
 
     ''' <summary>

@@ -27,6 +27,8 @@ namespace DevExpress.XtraTreeList
         public void MakeNodeVisible(TreeListNode node) { if (node == null) return; for (var p = node.ParentNode; p != null; p = p.ParentNode) p.Expanded = true; node.View.EnsureVisible(); }
         /// <summary>Ends editing of a node's text; a cell's value is taken when it is set.</summary>
         public void CloseEditor() { if (SelectedNode != null && SelectedNode.IsEditing) SelectedNode.EndEdit(false); }
+        /// <summary>Ends editing of a node's text without taking it.</summary>
+        public void HideEditor() { if (SelectedNode != null && SelectedNode.IsEditing) SelectedNode.EndEdit(true); }
         /// <summary>Checks or unchecks the node, and with checkChildren its children too.</summary>
         public void SetNodeCheckState(TreeListNode node, CheckState state, bool checkChildren)
         {
