@@ -148,6 +148,8 @@ Public Class MessageManagerNG
             ' Runs on every tick, so a backlog appears at one new popup per tick.
             ShowNext()
         Catch ex As Exception
+            ' A failed load or stamp read is retried on the next tick.
+            _reloadPending = True
         Finally
             ' If ReInitialize replaced this instance in the meantime, its disposed timer must stay
             ' stopped.
