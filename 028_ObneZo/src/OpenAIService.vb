@@ -278,6 +278,11 @@ Public Class OpenAIService
             Next
         End If
 
+        ' Add current user message as last message
+        If Not String.IsNullOrEmpty(userMessage) Then
+            messagesArray.Add(New JObject From {{"role", "user"}, {"content", userMessage}})
+        End If
+
         request("messages") = messagesArray
 
         Return request.ToString()
