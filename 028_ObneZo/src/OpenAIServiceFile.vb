@@ -180,15 +180,17 @@ Public Class OpenAIServiceFile
             }
 
             Dim jsonStr As String = requestBody.ToString()
-            Dim request As HttpRequestMessage = CreateMessageRequest(jsonStr)
-            Dim response As HttpResponseMessage = Await SendWithRetryAsync(request)
+            Using request As HttpRequestMessage = CreateMessageRequest(jsonStr)
+                Using response As HttpResponseMessage = Await SendWithRetryAsync(request)
 
-            If response.IsSuccessStatusCode Then
-                Return (True, "Verbindung zu OpenAI (Files API) erfolgreich.")
-            Else
-                Dim errorContent As String = Await response.Content.ReadAsStringAsync()
-                Return (False, $"Verbindung fehlgeschlagen: {ParseError(errorContent)}")
-            End If
+                    If response.IsSuccessStatusCode Then
+                        Return (True, "Verbindung zu OpenAI (Files API) erfolgreich.")
+                    Else
+                        Dim errorContent As String = Await response.Content.ReadAsStringAsync()
+                        Return (False, $"Verbindung fehlgeschlagen: {ParseError(errorContent)}")
+                    End If
+                End Using
+            End Using
         Catch ex As Exception
             ' Any exception is reported as a failed test and is never thrown to the caller.
             Return (False, $"Fehler: {ex.Message}")
