@@ -242,9 +242,10 @@ Partial Public Class ucVertragLiefer_edit
                         If i = Year(LIEFERZEIT_VON) Then
                             ' Weeks start on Monday, and week 1 is the first week with at least
                             ' four days in the new year. Early January can therefore fall in a
-                            ' high week number of the previous year, which then becomes the start
-                            ' week here.
+                            ' high week number of the previous year; the range then starts at
+                            ' week 1.
                             idx = DatePart(DateInterval.WeekOfYear, LIEFERZEIT_VON, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+                            If Month(LIEFERZEIT_VON) = 1 AndAlso idx > 50 Then idx = 1
                         Else
                             idx = 1
                         End If
@@ -262,9 +263,9 @@ Partial Public Class ucVertragLiefer_edit
                         Next
                     Next
             End Select
-            dt1.Columns.Add("SOLL_SUMME", Type.GetType("System.Int32"))
-            dt1.Columns.Add("IST_SUMME", Type.GetType("System.Int32"))
         End If
+        dt1.Columns.Add("SOLL_SUMME", Type.GetType("System.Int32"))
+        dt1.Columns.Add("IST_SUMME", Type.GetType("System.Int32"))
         bgcPlan.BeginUpdate()
         ' Bands and columns are cleared before PopulateColumns, so every call rebuilds the layout
         ' from dt1. The lookups by field name below need the columns it creates.
