@@ -761,7 +761,7 @@ Fin:
 
         Dim c_Doccument As New LanreTo.C_Dok_File_BM
         Try
-            Dim documentProcessor = New DevExpress.Pdf.PdfDocumentProcessor()
+            Using documentProcessor As New DevExpress.Pdf.PdfDocumentProcessor()
             documentProcessor.CreateEmptyDocument(pdfPathOut)
             For i As Integer = 0 To lIDsBMKopf.Count - 1
                 Dim pDokFileName As String = ""
@@ -776,6 +776,7 @@ Fin:
             Next
             documentProcessor.SaveDocument(pdfPathOut)
             documentProcessor.CloseDocument()
+            End Using
         Catch ex As Exception
             pdfPathOut = ""
             LanviVo.C_MssgBox.ucMssgBox("Fehler: " & ex.Message, LanviVo.ucMssgBoxTyp.cancel)
@@ -1330,6 +1331,7 @@ FIn:
         y.ShowDialog()
 
         Dim bolChanged As Boolean = ucBmKopf.IsWeiter
+        y.Dispose()
 
         Return bolChanged
     End Function
@@ -1375,7 +1377,7 @@ FIn:
         If Not ucNummer.ValueLock Then
             Dim frmInputBox As New CalneRio.F_InputBox
             Do
-                If frmInputBox.Run("", ucNummer.ValueCaption, strKopfNummer, "", 20) = False Then Return False
+                If frmInputBox.Run("", ucNummer.ValueCaption, strKopfNummer, "", 20) = False Then frmInputBox.Dispose() : Return False
                 ucNummer.Value = strKopfNummer
             Loop Until cGenNr.Check()
             frmInputBox.Dispose()
@@ -1492,7 +1494,7 @@ FIn:
                                                                 " INNER JOIN RECH_HOLZ_HAB ON RECH_HOLZ_HAB.ID_RECH_KOPF = RECH_KOPF.ID" &
                                                                 ") RECH_HOLZ_TMP ON RECH_HOLZ_TMP.ID_HAB = BM_HAB.ID_HAB" &
                                                                 " INNER JOIN HAB_RECH_DATA ON HAB_RECH_DATA.ID_T_KAT_ADRESS = A.ID_T_KAT_ADRESS AND HAB_RECH_DATA.ID_HAB = BM_HAB.ID_HAB" &
-                                                                " WHERE RECH_HOLZ_TMP.ID_HAB IS NULL AND HAB_RECH_DATA.ID_ADR = " & intAdrKundeNeu & " AND BM_KOPF.ID = " & pIdBM_Kopf)
+                                                                " WHERE RECH_HOLZ_TMP.ID_HAB IS NULL AND HAB_RECH_DATA.ID_ADR" & If(intAdrKundeNeu = 0, " IS NULL", " = " & intAdrKundeNeu) & " AND BM_KOPF.ID = " & pIdBM_Kopf)
 
             DorlaVex.C_Data.ExecuteSQL("UPDATE BM_KOPF SET ID_VERTRAG_KOPF = NULL  " &
                                          ",IST_ELDAT_ERHALTEN =  ISNULL(ADR.BM_ELDAT_ERHALTEN,0)  " &
