@@ -244,7 +244,11 @@ Public Class c_HAB_UFakt
                 ' Kubatur = quantity × factor, e.g. 8 × 2.5 = 20.
                 ATTO.Kubatur = decimal.Multiply(decMenge, ATTO.Ufakt_decimal)
                 ATTO.Menge = decMenge
-                LUTRO.Menge = decimal.Divide(decMenge, decTrocken)
+                If decTrocken <> 0 Then
+                    LUTRO.Menge = decimal.Divide(decMenge, decTrocken)
+                Else
+                    LUTRO.Menge = ""
+                End If
                 If LUTRO.Menge_decimal > 0 Then
                     ' LUTRO factor = ATTO Kubatur / LUTRO quantity, e.g. 20 / 10 = 2. The > 0
                     ' check avoids dividing by zero.
