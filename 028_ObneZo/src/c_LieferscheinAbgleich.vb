@@ -485,7 +485,7 @@ Public Class C_LieferscheinAbgleich
         End Sub
         ''' <summary>
         ''' Corrects one column so the parts add up to the total again. The remainder, rounded to
-        ''' three places, goes to the first row with the largest positive value. Example: STK 10
+        ''' three places, goes to the first row with the largest value. Example: STK 10
         ''' split 33.34/33.33/33.33 gives 3/3/3, so the first row becomes 4. Then empty values
         ''' become NULL and decimal commas become points, so the strings can go straight into SQL.
         ''' </summary>
@@ -496,7 +496,7 @@ Public Class C_LieferscheinAbgleich
             For row As Integer = 0 To listRows.Count - 1
                 If listRows(row).Item(i) <> "" Then
                     StkG = CDec(c_format.to_string(StkG - listRows(row).Item(i), "0.000"))
-                    If CDbl(listRows(row).Item(i)) > decMax Then
+                    If StkMaxRow = -1 OrElse CDbl(listRows(row).Item(i)) > decMax Then
                         decMax = listRows(row).Item(i)
                         StkMaxRow = row
                     End If
