@@ -186,6 +186,7 @@ Partial Public Class C_Rech
                     'Wenn noch kein Prnx dokument vorhanden ist,dann 
                     mst = New System.IO.MemoryStream()
                     Using doc As XtraReport = CreateRechnungDocument(pIdRechKopf, ReportTyp.Storno, pStrRepTemplatePath)
+                        If doc Is Nothing Then Exit Function
                         doc.PrintingSystem.SaveDocument(mst)
                     End Using
 
@@ -337,9 +338,9 @@ Partial Public Class C_Rech
     Public Shared Function ReportAktualize(ByVal pIdRechKopf As Integer, ByVal pReportType As ReportTyp) As String
         Dim strRepLast As String = ""
         If pReportType = ReportTyp.Lieferschein Then
-            ' Delivery notes always get an empty template path, which is recorded as NULL in
-            ' LIEFER_LAST_TEMPLATE_PATH.
-            Return ReportAktualize(pIdRechKopf, pReportType, "")
+            ' Delivery notes use the template from getReportVorlageLieferschein, which is
+            ' recorded in LIEFER_LAST_TEMPLATE_PATH.
+            Return ReportAktualize(pIdRechKopf, pReportType, getReportVorlageLieferschein(pIdRechKopf))
         End If
         strRepLast = getReportVorlage(pIdRechKopf)
         Return ReportAktualize(pIdRechKopf, pReportType, strRepLast)
