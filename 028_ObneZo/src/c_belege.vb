@@ -37,9 +37,9 @@ Public Class c_belege
                         Try
 
                             DorlaVex.C_Data.ExecuteSQL("wfp_BELEGE_KOPF_DEL", DorlaVex.C_Data.ParBindInt32("pIdBELEGEKopf", SelID))
-                            bolBack = True
 
                             DorlaVex.C_Data.Commit()
+                            bolBack = True
                         Catch ex As Exception
                             LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.Critical, "", "")
                             DorlaVex.C_Data.Rollback()
@@ -82,9 +82,9 @@ Public Class c_belege
                     Try
 
                         DorlaVex.C_Data.ExecuteSQL("wfp_BELEGE_DEL", DorlaVex.C_Data.ParBindInt32("pIdBELEGE", SelID))
-                        bolBack = True
 
                         DorlaVex.C_Data.Commit()
+                        bolBack = True
                     Catch ex As Exception
                         LanviVo.C_MssgBox.Meldung("FE-GL-34{" & vbCrLf & ex.Message & "}", LanviVo.ucMssgBoxTyp.Critical, "", "")
                         DorlaVex.C_Data.Rollback()
