@@ -262,6 +262,7 @@ Partial Public Class c_hab
                         Dim Meldtext As String = loc(If(action = 1, "2676", "2677"))
                         WaitFormDialog.ShowForm(parentForm, "Bitte warten ...", "Dateninitialisierung...")
                         WaitFormDialog.SetWaitFormDescription(Meldtext)
+                        Try
 
                         Dim ListPolter As String = ""
 
@@ -385,6 +386,14 @@ Partial Public Class c_hab
                             Next
                         End If
 
+                        Catch
+                            WaitFormDialog.CloseForm()
+                            For i = 0 To listHab_kopf.Count - 1
+                                LockOff("ID_HAB_KOPF", listHab_kopf.Item(i))
+                            Next
+                            ExecuteSQL("DROP TABLE #tmp_Ander")
+                            Throw
+                        End Try
                         WaitFormDialog.CloseForm()
                         flg2 = True
 
