@@ -307,6 +307,7 @@ Ende1:
 
                 tmpDt = Nothing
             End If
+            Verträge_Auswahl.Dispose()
         End If
     End Function
 
