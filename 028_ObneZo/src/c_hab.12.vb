@@ -87,7 +87,7 @@ Partial Public Class c_hab
                     AndAlso Not IsDBNull(pSenderObject.parent.mainview.GetFocusedRowCellValue("VERTRAG_KOPF_ID")) Then
 
                     Dim TmpDt As DataTable = C_Data.Table("SELECT ID_ADR_KU FROM VERTRAG_KOPF WHERE ID = " & pSenderObject.parent.mainview.GetFocusedRowCellValue("VERTRAG_KOPF_ID"))
-                    If tmpDt_Ku.Rows.Count = 0 Then
+                    If TmpDt.Rows.Count = 0 Then
                         C_MssgBox.Meldung("IN-HE-02")
                     Else
                         ' A different contract customer only raises a message and the entry is
