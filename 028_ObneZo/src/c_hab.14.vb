@@ -89,7 +89,7 @@ Partial Public Class c_hab
         ' The setting is a semicolon list of NAME=flag pairs, for example "LOS_NR=1;KUBATUR=0".
         ' Only a flag of exactly "1" selects a field.
         Dim sConfig As String = C_AppSettings.GetAppSettings(Of String)("GMAP_POLTER_TOOLTIP")
-        If sConfig = "" Then sConfig = "POLTER_NR"
+        If sConfig = "" Then sConfig = "POLTER_NR=1"
         Dim sConfigFeldArr() As String = Split(sConfig, ";")
 
         ' Parts follow the order of the setting, not the order of GetTooltipFields. Entries
@@ -118,6 +118,7 @@ Partial Public Class c_hab
     Public Shared Function GetTooltipFields() As List(Of CheckedListBoxItem)
         Dim lStrLocID As Collection = C_Loc.LoadColString(0, "542,567,432,563,2106,2107,3582", "")
         Dim sConfig As String = C_AppSettings.GetAppSettings(Of String)("GMAP_POLTER_TOOLTIP")
+        If sConfig = "" Then sConfig = "POLTER_NR=1"
 
         ' Each check state is read from the same setting that GetPolterTooltip uses, so the dialog
         ' and the map tooltip stay consistent.
