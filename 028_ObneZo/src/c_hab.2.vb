@@ -163,11 +163,12 @@ Partial Public Class c_hab
          ' IsChanged is read before Dispose, because disposing the form also disposes userClass,
          ' which sits in its Controls.
          Dim isChanged As Boolean = CType(userClass, IHabTabControls).IsChanged
+         Dim idItem As Integer = CType(userClass, IHabTabControls).IdItem
 
          pv_frmHabTab.Dispose()
          If isChanged Then
             ' pIdItem is written back only when the control reports a change.
-            pIdItem = pv_ID_Item
+            pIdItem = idItem
          End If
          If pReadOnly = False Then
             LanviVo.C_Lock.LockOff("ID_HAB_KOPF", pv_ID_HAB_KOPF)
