@@ -317,9 +317,12 @@ Partial Public Class c_hab
 
 
             WaitFormDialog.ShowForm(lLoc.Item("311"), lLoc.Item("205"))
-            Dim repDxWfp As XtraReport = C_Reports.Get_R_HAB(pReportTemplatePath, pIDs_Kopf)
-            WaitFormDialog.CloseForm()
-            Return repDxWfp
+            Try
+                Dim repDxWfp As XtraReport = C_Reports.Get_R_HAB(pReportTemplatePath, pIDs_Kopf)
+                Return repDxWfp
+            Finally
+                WaitFormDialog.CloseForm()
+            End Try
 
         End If
 
