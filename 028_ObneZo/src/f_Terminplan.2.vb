@@ -197,9 +197,9 @@ Partial Public Class F_Terminplan
             ' button went down. For example, from (10,10) to (14,15) it starts because dY is 5.
             If Math.Abs(e.X - _dragStartPoint.X) >= 5 OrElse Math.Abs(e.Y - _dragStartPoint.Y) >= 5 Then
 
-                ' The hit test uses the current position, so the dragged tile is the one under the
-                ' cursor after the move.
-                Dim tileViewInfo As TileViewHitInfo = tileViewAuftrag.CalcHitInfo(e.Location)
+                ' The hit test uses the press position, so the dragged tile is the one under the
+                ' cursor when the left button went down.
+                Dim tileViewInfo As TileViewHitInfo = tileViewAuftrag.CalcHitInfo(_dragStartPoint)
                 If tileViewInfo.RowHandle >= 0 Then
                     Dim row = TryCast(tileViewAuftrag.GetRow(tileViewInfo.RowHandle), PlanItem)
                     ' Only the order ID is carried in the drag data, not the PlanItem.
