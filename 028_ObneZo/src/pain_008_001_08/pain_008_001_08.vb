@@ -98,10 +98,9 @@ Public Class PersonIdentification13
     <System.Xml.Serialization.XmlIgnoreAttribute()>
     Public ReadOnly Property OthrSpecified() As Boolean
         Get
-            ' Othr must never be Nothing, because this reads Count with no null check. The public
-            ' setter on Othr lets a caller assign Nothing, and the next serialization would then
-            ' throw.
-            Return Me.Othr.Count <> 0
+            ' The public setter on Othr lets a caller assign Nothing, so Count is read only when
+            ' the collection exists; Nothing writes no Othr elements.
+            Return Me.Othr IsNot Nothing AndAlso Me.Othr.Count <> 0
         End Get
     End Property
     
