@@ -141,7 +141,7 @@ Public Class ucAIChat
 
             SendPrompt(s)
         End If
-        If e.ElementId = "btnRemove" Then
+        If e.ElementId = "btnRemove" AndAlso Not m_IsProcessing Then
             ClearHistory()
         End If
 
@@ -169,12 +169,7 @@ Public Class ucAIChat
         ' 1. Convert raw Markdown text (message.Text) to HTML
         htmlContent = Markdig.Markdown.ToHtml(message.Text)
 
-        ' 2. Decode the entities the converter produced
-        htmlContent = htmlContent.Replace("&quot;", """") _
-                                 .Replace("&amp;", "&") _
-                                 .Replace("&lt;", "<") _
-                                 .Replace("&gt;", ">") _
-                                 .Replace("&apos;", "'")
+        ' 2. The entities the converter produced stay escaped, so text is never read as markup
 
         ' Assign the converted HTML to the HtmlTemplate property (e.Template)
         e.Template.Template = e.Template.Template.Replace("${Text}", htmlContent)
