@@ -36,6 +36,7 @@ Public Class ucAIChatFile
     Private Shared ReadOnly MessagePipeline As MarkdownPipeline = New MarkdownPipelineBuilder().DisableHtml().Build()
     Private messagesBindingList As BindingList(Of ChatUIMessage) = New BindingList(Of ChatUIMessage)()
     Private m_ConversationHistory As List(Of ConversationMessage) = New List(Of ConversationMessage)()
+    Private m_HistoryVersion As Integer = 0
     Private m_IsProcessing As Boolean = False
     Private m_HasFileUploaded As Boolean = False
     Private m_RowCount As Integer = 0
@@ -173,6 +174,7 @@ Public Class ucAIChatFile
     Public Sub ClearHistory()
         messagesBindingList.Clear()
         m_ConversationHistory.Clear()
+        m_HistoryVersion += 1
         AddSystemMessage(C_Loc.MeldungText("IN-AI-07"))
     End Sub
     ''' <summary>
@@ -366,6 +368,7 @@ Public Class ucAIChatFile
             ' the summary's question count can exceed the questions answered.
             m_QuestionNr += 1
             latencySw = Stopwatch.StartNew()
+            Dim historyVersion As Integer = m_HistoryVersion
             ' The history already holds the new user entry at this point.
             response = Await m_AiService.GetResponseAsync(
                     m_SystemPrompt,
@@ -373,6 +376,8 @@ Public Class ucAIChatFile
                     String.Empty)
 
             latencySw.Stop()
+            ' A reply that arrives after the history was cleared belongs to the old conversation.
+            If historyVersion <> m_HistoryVersion Then Return
 
             ' Antwort verarbeiten
             If response.IsSuccess Then
