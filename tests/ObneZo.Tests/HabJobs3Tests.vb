@@ -301,4 +301,26 @@ Public Class HabJobs3Tests
         Assert.Equal(1, rows)
     End Sub
 
+    <Fact>
+    Public Sub InvoiceData_NoActiveInvoiceCategory_OpensWithItsEntry()
+        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' No invoice category yet: the tab counts are summed over no rows.
+        Dim rows As Integer = -1
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiRechDefault").PerformClick()
+                Using r = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_Rech_Data)().Single()
+                    rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(r, "gvHabdaten").DataRowCount
+                    r.Close()
+                End Using
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Equal(1, rows)
+    End Sub
+
 End Class
