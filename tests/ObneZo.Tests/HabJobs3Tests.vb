@@ -323,4 +323,38 @@ Public Class HabJobs3Tests
         Assert.Equal(1, rows)
     End Sub
 
+    <Fact>
+    Public Sub PriceCalculation_EntriesDifferingInUnitOnly_EachRowHoldsItsOwnEntry()
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, RM) VALUES (N'fm', N'Festmeter', 1, 0), (N'rm', N'Raummeter', 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, UNZULASSIG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0)",
+                       "INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 1, 3, 12.5, 12.5), (1, N'2', 1, 2, 2, 8, 5)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_T_ME, PREIS_EINH) VALUES (1, 1, 1, 40), (2, 1, 1, 40)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The price calculation opened from the list's header page, on its list tab; the customer's unit and price alike for both.
+        Dim ids As String = ""
+        Dim inDialog As New List(Of Exception)
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_HAB_Preiskalkulation)(
+                    Sub(d)
+                        Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(d, "xtcMain")
+                        xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(d, "xtpListe")
+                        Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "abgvEdit")
+                        ids = String.Join(" ", Enumerable.Range(0, gv.DataRowCount).Select(Function(i) gv.GetRowCellValue(i, "IDS").ToString))
+                    End Sub, inDialog)
+                Try
+                    Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiPreiskalkulation").PerformClick()
+                Finally
+                    tm.Dispose()
+                End Try
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Empty(inDialog)
+        Assert.Equal(",1 ,2", ids)
+    End Sub
+
 End Class
