@@ -92,6 +92,7 @@ Partial Public Class F_Lager
                         EnableButtons(True)
                         bolChange = True
                     End If
+                    frmZert.Dispose()
                 End If
             End If
         End If
