@@ -199,4 +199,19 @@ Public Class ObneZoBmTests
         Assert.Equal({"R-2"}, eudr.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r("REFERENZNUMMER").ToString).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub UpdateAdrKunde_CustomerRemoved_DropsTheOldContractFromThePileData()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_KOPF (NAME, ID_ACL, ID_ADR_KU) VALUES (N'BM-1', 1, 5)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BM_HAB (ID_HAB, ID_BM_KOPF) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_VERTRAG_KOPF, ID_VERTRAG_MENGEN) VALUES (1, 1, 5, 3, 4)")
+
+        ' The notice's customer is taken away (address 0), as the address search can leave it.
+        Assert.True(Global.ObneZo.c_BM.UpdateAdrKunde(1, 0))
+
+        Dim r = DorlaVex.C_Data.Table("SELECT ID_ADR, ID_VERTRAG_KOPF, ID_VERTRAG_MENGEN FROM HAB_RECH_DATA").Rows(0)
+        Assert.True(IsDBNull(r("ID_ADR")))
+        Assert.True(IsDBNull(r("ID_VERTRAG_KOPF")))
+        Assert.True(IsDBNull(r("ID_VERTRAG_MENGEN")))
+    End Sub
 End Class

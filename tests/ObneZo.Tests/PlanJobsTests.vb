@@ -316,6 +316,31 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Lager_Inventory_CountChangedToTheExpectedStock_StoresItAndDropsTheDifference()
+        Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
+            "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_INVENTURLAGER, UNZULASSIG) VALUES (N'Inventur', 1, 1, 0)",
+            "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
+            "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (1, 1)",
+            "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')")
+        ' A count of 7 against the expected 10 is saved; then the same count is edited to 10 and saved again.
+        InForm(Of Global.ObneZo.F_Lager)(
+            Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "LAGER_GRUPPE1", 1, False),
+            Sub(f)
+                M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
+                Click(f, "bbiNeu")
+                LogistikJobsTests.TypeInCell(M(f, "gvInventur"), 0, "MENGE", "7")
+                Click(f, "bbiSpeichern")
+                M(f, "gvInventurKopf").FocusedRowHandle = 0
+                Click(f, "bbiBearbeiten")
+                LogistikJobsTests.TypeInCell(M(f, "gvInventur"), 0, "MENGE", "10")
+                Click(f, "bbiSpeichern")
+            End Sub)
+        Assert.Equal(10D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM LAGERINVENTURBUCHUNG WHERE ID_LAGERINVENTUR_KOPF = 1 AND ID_T_WARENKATALOG = 1").Rows(0)(0)))
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM LAGERBUCHUNG WHERE IST_INVENTUR = 1").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub F_Lager_Inventory_BeforeTheLastCount_IsRefused()
         Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
             "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
