@@ -217,6 +217,40 @@ Public Class RechJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub F_Rech_TimberSelection_TwoGroupedRowsRemoved_AllTheirEntriesLeaveTheInvoice()
+        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
+                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1)",
+                       "INSERT INTO ADR (NUMMER, NAME) VALUES (N'1', N'Forstbetrieb'), (N'300', N'Säge Süd')",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1), (N'Hieb 2', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1), (2)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10), (1, N'2', 1, 2, 6, 6), (2, N'1', 1, 1, 4, 4), (2, N'2', 1, 1, 5, 5)",
+                       "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS, ID_ADR, ID_T_ME, PREIS_EINH) VALUES (1, 1, 2, 1, 80), (2, 1, 2, 1, 50), (3, 1, 2, 1, 60), (4, 1, 2, 1, 70)",
+                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU, IST_NETTO, IST_ABSCHLAGSZAHLUNG) VALUES (1, 1, 2, 1, 0)",
+                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 1), (1, 2), (1, 3), (1, 4)",
+                       "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10|10|', N'VIEW_RECH_HDS_KUNDE', 1, 1)",
+                       "INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0) VALUES (N'RECHFA_KUNDE', 1, 1)",
+                       "INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'RECHFA_KUNDE', 1, 1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim failures As New List(Of Exception)
+        ' The invoice's selection, grouped: one row per list. The user selects both lists' rows and removes them.
+        InInvoice(failures,
+            Sub(f)
+                Using tm = OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                    Sub(z)
+                        CType(M(z, "bciGruppieren"), DevExpress.XtraBars.BarCheckItem).Checked = True
+                        Dim gv = CType(M(z, "gvIZ2"), DevExpress.XtraGrid.Views.Grid.GridView)
+                        Assert.Equal(2, gv.RowCount)
+                        gv.SelectAll()
+                        Click(z, "bbiiStammLoschen")
+                    End Sub, failures)
+                    Click(f, "bbiHIZ")
+                End Using
+            End Sub)
+        Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM RECH_HOLZ_HAB").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub F_Angebot_Timber_ListChosenByTheTreeColumnTheUserPicks_EntriesBecomeTheOffersLines()
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1)",
