@@ -226,6 +226,7 @@ Partial Public Class F_Imp_Zuord_WFP
         For Each mv As Object() In MappingViews()
             Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = mv(0)
             gv.CloseEditor()
+            gv.UpdateCurrentRow()
             For i = 0 To gv.RowCount - 1
                 Dim rowhandle As Integer = gv.GetRowHandle(i)
                 If gv.GetRowCellValue(rowhandle, CStr(mv(1))).ToString = "" OrElse gv.GetRowCellValue(rowhandle, CStr(mv(2))).ToString = "" Then
