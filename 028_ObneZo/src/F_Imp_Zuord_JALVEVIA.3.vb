@@ -370,6 +370,12 @@ Partial Public Class F_Imp_Zuord_JALVEVIA
         gvME.CloseEditor()
         gvHSsage.CloseEditor()
         gvHSind.CloseEditor()
+        gvHA.UpdateCurrentRow()
+        gvGKL.UpdateCurrentRow()
+        gvSTKL.UpdateCurrentRow()
+        gvME.UpdateCurrentRow()
+        gvHSsage.UpdateCurrentRow()
+        gvHSind.UpdateCurrentRow()
 
         For X = 0 To Me.gvHA.RowCount - 1
             IdZeile = gvHA.GetRowHandle(X)
