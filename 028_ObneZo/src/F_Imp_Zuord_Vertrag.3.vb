@@ -195,6 +195,11 @@ Partial Public Class F_Imp_Zuord_Vertrag
         gvGKL.CloseEditor()
         gvSTKL.CloseEditor()
         gvME.CloseEditor()
+        gvHS.UpdateCurrentRow()
+        gvHA.UpdateCurrentRow()
+        gvGKL.UpdateCurrentRow()
+        gvSTKL.UpdateCurrentRow()
+        gvME.UpdateCurrentRow()
 
         ' ------------- keine leeren Einträge
 
