@@ -278,6 +278,19 @@ Public Class ImportJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub IMPORTFHP_AddedToAListWithTheLotsNineAndTen_GoesIntoTheNewLotEleven()
+        Dim file As String = FhpFile()
+        Dim text As String = System.IO.File.ReadAllText(file)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Import', N'', N'IMPORT_IMPORTFHP', 1, 1)")
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()))
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_LOS_KOPF (ID_HAB_KOPF, LOSNR) VALUES (1, N'9')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_LOS_KOPF (ID_HAB_KOPF, LOSNR) VALUES (1, N'10')")
+        System.IO.File.WriteAllText(file, text)
+        ImportFhp(file, Sub(f) Assert.Contains("In-GL-23", Messages()), pAnswer:="No") ' added to the list that is there
+        Assert.Equal("1|11", String.Join("|", DorlaVex.C_Data.Table("SELECT HAB_LOS_KOPF.LOSNR FROM HAB INNER JOIN HAB_LOS_KOPF ON HAB_LOS_KOPF.ID = HAB.ID_LOS_KOPF ORDER BY HAB.ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub IMPORTFHP_ALockedListOfThatName_IsRefused()
         Dim file As String = FhpFile()
         Dim text As String = System.IO.File.ReadAllText(file)

@@ -246,6 +246,14 @@ Public Class ImportJobsTests
         Assert.True(IO.File.Exists(file))
     End Sub
 
+    <Fact>
+    Public Sub IMPORTVERTRAG_AnEmptyDeliveryDate_IsListed_AndImported()
+        Dim file As String = VertragFile()
+        System.IO.File.WriteAllText(file, System.IO.File.ReadAllText(file).Replace("</DATUM_VERTRAG>", "</DATUM_VERTRAG><DATUM_LIEFER_VON></DATUM_LIEFER_VON>"))
+        ImportVertrag(file, Sub(f) Assert.Contains("In-GL-23", Messages()))
+        Assert.Equal("V-IMP-1", DorlaVex.C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF").Rows(0)(0).ToString)
+    End Sub
+
     ' A mobile recorder's list: its head (name, date, state, UUID) and two logs (type 1: species, count, volume).
     Private Function NgFile() As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
