@@ -34,7 +34,7 @@ Partial Public Class F_RechJournal
             ' arrive sorted by DATUM, or one date ends up split over several blocks.
             If iIdx1 = 0 OrElse pDtByRef.Rows(iIdx1 - 1)("DATUM") <> dr("DATUM") Then
                 xmlFile.CstmrCdtTrfInitn.PmtInf.Add(New pain_001_001_03_004.PaymentInstructionInformation3 With {
-                     .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString,
+                     .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString & iIdx1.ToString,
                      .PmtMtd = pain_001_001_03_004.PaymentMethod3Code.Trf,
                      .PmtTpInf = New pain_001_001_03_004.PaymentTypeInformation19 With {.SvcLvl = New pain_001_001_03_004.ServiceLevel8Choice With {.Cd = "SEPA"}},
                      .ReqdExctnDt = If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, dr("DATUM")),
@@ -101,7 +101,7 @@ Partial Public Class F_RechJournal
                 ' the second block on, because a nonzero index converts to True.
                 If iIdx1 Then ReDim Preserve aCustomerCreditTransferInitiationV09(UBound(aCustomerCreditTransferInitiationV09) + 1)
                 aCustomerCreditTransferInitiationV09(UBound(aCustomerCreditTransferInitiationV09)) = New pain_001_001_09_GBIC_5.PaymentInstruction30 With {
-                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString,
+                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString & iIdx1.ToString,
                          .PmtMtd = pain_001_001_09_GBIC_5.PaymentMethod3Code.TRF,
                          .ReqdExctnDt = New pain_001_001_09_GBIC_5.DateAndDateTime2Choice With {.Item = If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, dr("DATUM"))},
                          .Dbtr = New pain_001_001_09_GBIC_5.PartyIdentification135 With {.Nm = KontoInHaber},
@@ -196,7 +196,7 @@ Partial Public Class F_RechJournal
                 ' blocks, because a nonzero index converts to True.
                 If iIdx1 Then ReDim Preserve aCustomerCreditTransferInitiationV09(UBound(aCustomerCreditTransferInitiationV09) + 1)
                 aCustomerCreditTransferInitiationV09(UBound(aCustomerCreditTransferInitiationV09)) = New pain_001_001_09.PaymentInstruction30 With {
-                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString,
+                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString & iIdx1.ToString,
                          .PmtMtd = pain_001_001_09.PaymentMethod3Code.TRF,
                          .ReqdExctnDt = New pain_001_001_09.DateAndDateTime2Choice With {.Item = If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, dr("DATUM"))},
                          .Dbtr = New pain_001_001_09.PartyIdentification135 With {.Nm = KontoInHaber},
