@@ -25,7 +25,7 @@ Partial Public Class F_RechJournal
             Dim dr As DataRow = pDtByRef.Rows(iIdx1)
             If iIdx1 = 0 OrElse pDtByRef.Rows(iIdx1 - 1)("DATUM") <> dr("DATUM") Then
                 xmlFile.CstmrCdtTrfInitn.PmtInf.Add(New pain_001_002_03.PaymentInstructionInformationSCT With {
-                     .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString,
+                     .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString & iIdx1.ToString,
                      .PmtMtd = pain_001_002_03.PaymentMethodSCTCode.TRF,
                      .PmtTpInf = New pain_001_002_03.PaymentTypeInformationSCT1 With {.SvcLvl = New pain_001_002_03.ServiceLevelSEPA With {.Cd = "SEPA"}},
                      .ReqdExctnDt = If(bsiAusfuhrungsdatum.Checked, ucdEinzugsdatum.ValueDate, dr("DATUM")),
@@ -74,7 +74,7 @@ Partial Public Class F_RechJournal
             Dim dr As DataRow = pDtByRef.Rows(iIdx1)
             If iIdx1 = 0 OrElse pDtByRef.Rows(iIdx1 - 1)("DATUM") <> dr("DATUM") Then
                 pmtInf.Add(New pain_001_001_03_GBIC_3.PaymentInstructionInformation3 With {
-                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString,
+                         .PmtInfId = "D00" + pDtByRef.Rows(0)("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1)("ADRNR").ToString & iIdx1.ToString,
                          .PmtMtd = pain_001_001_03_GBIC_3.PaymentMethod3Code.TRF,
                          .NbOfTxs = "0",
                          .CtrlSum = 0,
