@@ -88,4 +88,35 @@ Public Class SepaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RechJournal_Sepa_DebitFileWithTwoDueDates_GetsOneBlockIdPerDate_AndTheCreditorSchemeId()
+        Dim oldDir = Environment.CurrentDirectory
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        LanviVo.C_SharedData.ID_User = 1 : LanviVo.C_SharedData.ID_ACL = 1
+        Try
+            Dim blz = NewId("INSERT INTO T_BLZ (NUMMER, LANG, BIC) VALUES (N'32000', N'Raiffeisen', N'RZOOAT2L')")
+            Dim mandant = NewId("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, FIRMA) VALUES (N'1', N'FORST', N'Forstbetrieb Nord')")
+            DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET ID_ADR = " & mandant & " WHERE ID = 1")
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_BANK (ID_ADR, ID_T_BLZ, IBAN, GLAUBIGER_ID, RECHNUNG) VALUES (" & mandant & ", " & blz & ", N'AT61 1904 3002 3457 3201', N'AT98ZZZ00000000001', 1)")
+            Dim zahlart = NewId("INSERT INTO T_ZAHLART (KURZ, LANG, IST_SEPA, FUR_AUSGANGSRECHNUNG, FUR_EINGANGSRECHNUNG, UNZULASSIG, LDNR) VALUES (N'SEPA', N'SEPA', 1, 1, 1, 0, 1)")
+            Dim kaeufer = NewId("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG, IST_RECHNUNG, UNZULASSIG, LDNR) VALUES (N'K', N'Käufer', N'KAEUFER', 1, 1, 0, 1)")
+            Dim ibans = {"DE89370400440532013000", "AT483200000012345864"}, faellig = {"2099-03-31", "2099-04-30"}
+            For i = 0 To 1
+                Dim kunde = NewId("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME) VALUES (N'10" & i & "', N'K" & i & "', N'Kunde " & i & "')")
+                DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_BANK (ID_ADR, ID_T_BLZ, IBAN, KONTOINHABER, RECHNUNG, GUTSCHRIFT) VALUES (" & kunde & ", " & blz & ", N'" & ibans(i) & "', N'Kunde " & i & "', 1, 1)")
+                DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU, ID_T_KAT_ADRESS, ID_T_ZAHLART, NUMMER, DATUM_RECH, DATUM_FREIGABE, DATUM_NETTO, BRUTTOPREIS) VALUES (1, " &
+                                           kunde & ", " & kaeufer & ", " & zahlart & ", N'R" & i & "', '2026-03-01', '2026-03-01', '" & faellig(i) & "', 100)")
+            Next
+
+            Dim lastschrift = Text.RegularExpressions.Regex.Replace(File.ReadAllText(Export(kaeufer, "pain.008.001.08.xsd")), ">\s+<", "><")
+            ' One payment block per due date, each with its own id, and the creditor id as scheme id.
+            Dim ids = Text.RegularExpressions.Regex.Matches(lastschrift, "<PmtInfId>([^<]*)</PmtInfId>").Cast(Of Text.RegularExpressions.Match)().Select(Function(x) x.Groups(1).Value).ToArray()
+            Assert.Equal(2, ids.Length)
+            Assert.Equal(2, ids.Distinct().Count())
+            Assert.Contains("<CdtrSchmeId><Id><PrvtId><Othr><Id>AT98ZZZ00000000001</Id><SchmeNm><Prtry>SEPA</Prtry></SchmeNm></Othr></PrvtId></Id></CdtrSchmeId>", lastschrift)
+        Finally
+            Environment.CurrentDirectory = oldDir
+        End Try
+    End Sub
+
 End Class
