@@ -236,7 +236,7 @@ Public Class c_vertrag
 				If Step0 = 1 Then
 					Exit Do
 				Else
-					If Not delete(pIdVertragKopf) Then GoTo WhEnd
+					If Not delete(pIdVertragKopf, False) Then GoTo WhEnd
 					Exit Do
 				End If
 			End If
@@ -293,6 +293,7 @@ WhEnd:
 		LanviVo.C_Position.LoadFormDX(frm)
 		frm.ShowDialog()
 		LanviVo.C_Position.SaveFormDX(frm)
+		frm.Dispose()
 
 		lngRet = True
 
@@ -322,6 +323,7 @@ WhEnd:
 		LanviVo.C_Position.LoadFormDX(frm)
 		frm.ShowDialog()
 		LanviVo.C_Position.SaveFormDX(frm)
+		frm.Dispose()
 
 		lngRet = True
 
@@ -362,6 +364,7 @@ WhEnd:
 			lngRet = CType(.Controls(0), ucVertragKopf_edit).bolChange
 			pIdKopf = CType(.Controls(0), ucVertragKopf_edit).GetNewID
 		End With
+		frm.Dispose()
 
 		Return (lngRet)
 
@@ -560,7 +563,7 @@ WhEnd:
 			' Only invoice categories the user can both see and edit are offered.
 			If LanviVo.C_Rights.IsNodeVisible("HOLZVERTRAGE_" & dt.Rows(step0).Item("TYP")) And Not LanviVo.C_Rights.IsNodeReadOnly("HOLZVERTRAGE_" & dt.Rows(step0).Item("TYP")) Then
 
-				Sql &= If(Sql = "", "", " UNION ALL ") & "SELECT " & dt.Rows(step0).Item("ID") & " AS ID, '" & dt.Rows(step0).Item("LANG") & "' AS LANG"
+				Sql &= If(Sql = "", "", " UNION ALL ") & "SELECT " & dt.Rows(step0).Item("ID") & " AS ID, '" & Replace(dt.Rows(step0).Item("LANG").ToString(), "'", "''") & "' AS LANG"
 				i += 1
 			End If
 		Next
@@ -611,7 +614,7 @@ WhEnd:
 					' documents, signatures, release, lock and close states, and the
 					' frame-contract flag.
 					Case "ID", "NUMMER", "ID_ACL", "ID_USERS",
-						"ID_USERS_AND", "ID_T_KAT_ADRESS", If(bolAdrExist, "", "ID_ADR_KU"), If(bolAdrExist, "", "ID_ADR_ANSPP_KU"),
+						"ID_USERS_ANDERUNG", "ID_T_KAT_ADRESS", If(bolAdrExist, "", "ID_ADR_KU"), If(bolAdrExist, "", "ID_ADR_ANSPP_KU"),
 					 "DATUM", "DATUM_ANDERUNG", "GUID", "DOKUMENT", "DOKUMENT_FILE", "LAST_TEMPLATE_PATH", "UNTERSCHRIFT", "UNTERSCHRIFT_2", "ROW_VERSION",
 						 "DATUM_GESPERRT", "ID_USERS_GESPERRT", "DATUM_FREIGABE", "ID_USERS_FREIGABE", "ID_USERS_ABGESCHLOSSEN",
 					 "DATUM_ABGESCHLOSSEN", "ACL_EMPTY", "IST_RAHMENVERTRAG"
@@ -834,10 +837,10 @@ WhEnd:
 					Case "PREIS"
 						If ExxistAbrech Then
 							Sql &= IIf(Sql = "", "", ",") & dtVpreis.Columns(step0).ColumnName & " = " &
-								  "(SELECT MAX(VERTRAG_ABRECH_PREIS.PREIS)" &
+								  "ISNULL((SELECT MAX(VERTRAG_ABRECH_PREIS.PREIS)" &
 								  " FROM VERTRAG_ABRECH" &
 								  " LEFT JOIN VERTRAG_ABRECH_PREIS ON VERTRAG_ABRECH_PREIS.ID_VERTRAG_ABRECH = VERTRAG_ABRECH.ID" &
-								  " WHERE VERTRAG_ABRECH.ID_VERTRAG_KOPF = " & ID_Source & " AND VERTRAG_ABRECH.ID_T_KAT_ADRESS = " & ID_T_KatAdress & " AND VERTRAG_ABRECH_PREIS.ID_VERTRAG_PREIS = @@@@@)"
+								  " WHERE VERTRAG_ABRECH.ID_VERTRAG_KOPF = " & ID_Source & " AND VERTRAG_ABRECH.ID_T_KAT_ADRESS = " & ID_T_KatAdress & " AND VERTRAG_ABRECH_PREIS.ID_VERTRAG_PREIS = @@@@@),(SELECT PREIS FROM VERTRAG_PREIS WHERE ID = @@@@@))"
 						Else
 							Sql &= IIf(Sql = "", "", ",") & dtVpreis.Columns(step0).ColumnName & " = (SELECT " & dtVpreis.Columns(step0).ColumnName & " FROM VERTRAG_PREIS WHERE ID = @@@@@)"
 						End If
@@ -1333,8 +1336,8 @@ WhEnd:
 				Do
 					' The user edits the proposal until it is unique. Cancelling or clearing the
 					' field returns "" and nothing is written.
-					If myForm.Run("", arrTxt.Item("696"), strNum, "FILENAME", 50) = False Then Return ("")
-					If strNum = "" Then Return ("")
+					If myForm.Run("", arrTxt.Item("696"), strNum, "FILENAME", 50) = False Then myForm.Dispose() : Return ("")
+					If strNum = "" Then myForm.Dispose() : Return ("")
 				Loop Until UniqueVertNummer(strNum, 0)
 				DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET NUMMER = '" & Replace(strNum, "'", "''") & "' WHERE ID = " & ID_Kopf)
 				myForm.Dispose()
@@ -1483,6 +1486,8 @@ WhEnd:
 			ElseIf J <> 0 Then
 
 				NewStrNum = Left(vertraNumRef, J - 1) & M & Mid(vertraNumRef, J + 3)
+			Else
+				Exit Do
 			End If
 		Loop While (DorlaVex.C_Data.Table("SELECT VERTRAG_KOPF.ID FROM VERTRAG_KOPF INNER JOIN EINST_VERTRAGNR A ON A.ID = " & numformatRef & " INNER JOIN EINST_VERTRAGNR ON EINST_VERTRAGNR.ID_T_KAT_ADRESS = VERTRAG_KOPF.ID_T_KAT_ADRESS AND EINST_VERTRAGNR.STANDART = 1 AND EINST_VERTRAGNR.FORMATNR = A.FORMATNR WHERE VERTRAG_KOPF.NUMMER = '" & NewStrNum & "'").Rows.Count <> 0)
 		' Wenn kein Eintrag gefunden wurde wird ein neuer erstellt,ansonsten wird die letzte Nummer aktualisiert
