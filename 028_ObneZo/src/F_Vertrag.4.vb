@@ -154,9 +154,9 @@ Partial Public Class F_Vertrag
                             If File.Exists(strPdf) Then
                                 File.Delete(strPdf)
                             End If
-                            Dim exportStream = New FileStream(strPdf, FileMode.Create)
-                            exportStream.Write(bytPdf, 0, bytPdf.Length - 1)
-                            exportStream.Close()
+                            Using exportStream = New FileStream(strPdf, FileMode.Create)
+                                exportStream.Write(bytPdf, 0, bytPdf.Length)
+                            End Using
                         Catch ex As Exception
                             C_MssgBox.ucMssgBox("Fehler: " & vbCrLf & vbCrLf & "Path: " & strPdf & vbCrLf & vbCrLf & ex.Message, ucMssgBoxTyp.Exclamation, "", "")
                             ' Clearing the path skips the append for this attachment only, and the
