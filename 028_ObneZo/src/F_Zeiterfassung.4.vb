@@ -186,7 +186,7 @@ Partial Public Class F_Zeiterfassung
         uccNichtVerrechnen.ValueChecked = False
 
 
-        teTimeStart.EditValue = defaultTimeValue
+        If Not teTimeStart.Enabled Then teTimeStart.EditValue = defaultTimeValue
         teTimeStop.EditValue = defaultTimeValue
         Call RequiredGeoPosition()
         SumKosten()
@@ -207,6 +207,7 @@ Partial Public Class F_Zeiterfassung
             C_Data.Commit()
         Catch ex As Exception
             C_Data.Rollback()
+            C_MssgBox.ucMssgBox(ex.Message, ucMssgBoxTyp.Error, "", "")
             Exit Sub
         End Try
         ' The row is removed from the grid only after the commit. DoEvents processes pending
