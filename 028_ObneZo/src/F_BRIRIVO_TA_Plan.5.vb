@@ -130,6 +130,7 @@ Partial Public Class F_BRIRIVO_TA_Plan
                 For vYear As Integer = Year(pLieferZeitVon) To Year(pLieferZeitBis)
                     If vYear = Year(pLieferZeitVon) Then
                         mLieferZeitVonPeriod = DatePart(DateInterval.WeekOfYear, pLieferZeitVon, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+                        If Month(pLieferZeitVon) = 1 AndAlso mLieferZeitVonPeriod > 50 Then mLieferZeitVonPeriod = 1
                     Else
                         mLieferZeitVonPeriod = 1
                     End If
