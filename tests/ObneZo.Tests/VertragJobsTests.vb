@@ -288,6 +288,39 @@ Public Class VertragJobsTests
         Return CDbl(line(2))
     End Function
 
+    <Fact>
+    Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeOnlyRenewsTheLabels_ShowsTheRenewedLabel()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
+        Dim failures As New List(Of Exception), shown As String = ""
+        InContract(
+            Sub(f)
+                Dim dp = M(f, "docPreis")
+                Doc(dp, True)
+                Dim up = dp.MaximizedControl
+                Click(up, "bbiNeu")
+                M(up, "uctBezeichnung").Value = "Fichte Langholz"
+                Key(M(up, "ucnPreis"), "80")
+                Key(M(up, "uchMe"), "fm")
+                M(up, "uctHolzart").Value = "FI"
+                Click(up, "bbiSpeichern")
+                M(up, "gvPreis").SelectRow(0)
+                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
+                    Sub(w)
+                        ' Only the option that renews the labels from the lines' selections.
+                        Click(w, "bciBeziechAktualisieren")
+                        Click(w, "bbiSerienAnderung")
+                        Assert.False(w.Visible, "the serial change stayed open; messages: " & Messages())
+                    End Sub, failures)
+                    Click(up, "bbiSerienAnderung")
+                End Using
+                shown = M(up, "gvPreis").GetRowCellValue(0, "BEZEICHNUNG").ToString
+                Doc(dp, False)
+            End Sub)
+        If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
+        Assert.Equal("FI|FI", shown & "|" & DorlaVex.C_Data.Table("SELECT BEZEICHNUNG FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0).ToString)
+    End Sub
+
     ''' <summary>Keys pText into the value box of a field, which a user sees only where it lies within the field.</summary>
     Private Shared Sub Key(pField As Control, pText As String)
         Dim box = CType(M(pField, "txtValue"), Control)
@@ -310,6 +343,20 @@ Public Class VertragJobsTests
         Assert.Equal(120D, CDec(DorlaVex.C_Data.Table("SELECT MENGE FROM VERTRAG_MENGEN WHERE ID_VERTRAG = " & idNew).Rows(0)(0)))
         Assert.Equal(85D, CDec(DorlaVex.C_Data.Table("SELECT PREIS FROM VERTRAG_PREIS WHERE ID_VERTRAG = " & idNew).Rows(0)(0)))
         Assert.Equal(2D, CDec(DorlaVex.C_Data.Table("SELECT WERT FROM VERTRAG_ABSCHLAG WHERE ID_VERTRAG_KOPF = " & idNew).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub HOLZVERTRAGE_Kopieren_WithASettlementOfOneLine_TheOtherLineKeepsItsContractPrice()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 0, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO EINST_VERTRAGNR (ID_T_KAT_ADRESS, FORMATNR, STANDART, MANUELL) VALUES (1, N'V-XXX', 1, 0)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_KOPF (NUMMER, ID_T_KAT_ADRESS, DATUM) VALUES (N'V-001', 1, '2026-03-01')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_PREIS (ID_VERTRAG, BEZEICHNUNG, PREIS) VALUES (1, N'Fichte B', 85), (1, N'Kiefer B', 70)")
+        ' The contract's settlement in its own category priced only the first line.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_ABRECH (ID_VERTRAG_KOPF, ID_T_KAT_ADRESS) VALUES (1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_ABRECH_PREIS (ID_VERTRAG_ABRECH, ID_VERTRAG_PREIS, PREIS) VALUES (1, 1, 90)")
+        Dim idNew As Integer
+        Assert.True(Global.ObneZo.c_vertrag.Copy(Nothing, 1, idNew), Messages())
+        Assert.Equal("Fichte B 90|Kiefer B 70", String.Join("|", DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, PREIS FROM VERTRAG_PREIS WHERE ID_VERTRAG = " & idNew & " ORDER BY BEZEICHNUNG").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & If(IsDBNull(r(1)), "", CDec(r(1)).ToString("0.##")))))
     End Sub
 
     ''' <summary>The owner's forest-care contract W-1 with a planned measure (2 ha) and a proof, his site 12a (4.5 ha) and
