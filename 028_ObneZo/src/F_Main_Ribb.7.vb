@@ -52,6 +52,11 @@ Partial Public Class F_Main_Ribb
                 AddHandler bbiLogistikVorlage.ItemClick, AddressOf bbiLogistikNeuAusVorlage_ItemClick
             Case Else
                 bbiLogistikVorlage.ButtonStyle = BarButtonStyle.DropDown
+                Dim oldPop As PopupMenu = TryCast(bbiLogistikVorlage.DropDownControl, PopupMenu)
+                If oldPop IsNot Nothing Then
+                    CalneRio.C_Menu.DisposeItems(oldPop.ItemLinks, AddressOf bbiLogistikNeuAusVorlage_ItemClick)
+                    oldPop.Dispose()
+                End If
                 Dim popControl As New PopupMenu(components)
                 popControl.Ribbon = rcMain
                 For i As Integer = 0 To liste.Count - 1
@@ -221,6 +226,7 @@ Partial Public Class F_Main_Ribb
                     C_MssgBox.textNo = ColString("157")
                     Dim y As MsgBoxResult = C_MssgBox.ucMssgBox(C_Loc.MeldungText("FE-LA-01{" & dt.ToString("MMMM yyyy") & "}") & vbNewLine & C_Loc.MeldungText("SI-LA-01"), ucMssgBoxTyp.YesNo)
                     If y <> MsgBoxResult.Yes Then
+                        frmReport.Dispose()
                         Exit Sub
                     End If
                     Dim box As New CalneRio.F_InputBox
@@ -244,6 +250,7 @@ Partial Public Class F_Main_Ribb
                         End If
                     Loop
                     If Not blnOK Then
+                        frmReport.Dispose()
                         Exit Sub
                     End If
                 End If
