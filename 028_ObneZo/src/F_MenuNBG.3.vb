@@ -103,9 +103,8 @@ Partial Public Class F_MenuNBG
         If ofdImage.ShowDialog() = DialogResult.OK Then
             uctImageTile.Value = ofdImage.FileName
 
-            Dim fs = New IO.FileStream(uctImageTile.Value, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim img = Image.FromStream(fs)
-            fs.Close()
+            Using fs = New IO.FileStream(uctImageTile.Value, IO.FileMode.Open, IO.FileAccess.Read)
+            Using img = Image.FromStream(fs)
 
             ' Both sides must be exactly 128 pixels. Otherwise the actual size is reported, and
             ' the name and preview are cleared.
@@ -123,6 +122,8 @@ Partial Public Class F_MenuNBG
             ' IMG_128.
             Dim ba As Byte() = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(img, img.RawFormat)
             peImgTile.EditValue = ba
+            End Using
+            End Using
         End If
     End Sub
 #End Region
@@ -135,9 +136,8 @@ Partial Public Class F_MenuNBG
         If ofdImage.ShowDialog() = DialogResult.OK Then
             uctImageGroup16.Value = ofdImage.FileName
 
-            Dim fs = New IO.FileStream(uctImageGroup16.Value, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim img = Image.FromStream(fs)
-            fs.Close()
+            Using fs = New IO.FileStream(uctImageGroup16.Value, IO.FileMode.Open, IO.FileAccess.Read)
+            Using img = Image.FromStream(fs)
 
             If Not img.Width = 16 Or Not img.Height = 16 Then
                 C_MssgBox.Meldung("FE-G1-04{" & img.Width & "}{" & img.Height & "}", ucMssgBoxTyp.Wichtig, "", "")
@@ -150,6 +150,8 @@ Partial Public Class F_MenuNBG
             uctImageGroup16.Value = fi.Name
             Dim ba As Byte() = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(img, img.RawFormat)
             peImgGr16.EditValue = ba
+            End Using
+            End Using
         End If
     End Sub
 #End Region
@@ -162,9 +164,8 @@ Partial Public Class F_MenuNBG
         If ofdImage.ShowDialog() = DialogResult.OK Then
             uctImageGroup32.Value = ofdImage.FileName
 
-            Dim fs = New IO.FileStream(uctImageGroup32.Value, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim img = Image.FromStream(fs)
-            fs.Close()
+            Using fs = New IO.FileStream(uctImageGroup32.Value, IO.FileMode.Open, IO.FileAccess.Read)
+            Using img = Image.FromStream(fs)
 
             If Not img.Width = 32 Or Not img.Height = 32 Then
                 C_MssgBox.Meldung("FE-G1-04{" & img.Width & "}{" & img.Height & "}", ucMssgBoxTyp.Wichtig, "", "")
@@ -177,6 +178,8 @@ Partial Public Class F_MenuNBG
             uctImageGroup32.Value = fi.Name
             Dim ba As Byte() = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(img, img.RawFormat)
             peImgGr32.EditValue = ba
+            End Using
+            End Using
         End If
     End Sub
 #End Region
