@@ -43,6 +43,7 @@ Partial Public Class F_MenuTreeNode
         Me.uchModuleForm.Value = ""
         Me.uchModuleForm.ValueID = ""
         Me.uchModuleForm.ValueLong = ""
+        Me.peImgTile.EditValue = Nothing
 
 
         Dim dtb As DataTable = Table(StrSql)
@@ -272,6 +273,7 @@ Partial Public Class F_MenuTreeNode
                 p.StartInfo.RedirectStandardOutput = True
                 p.StartInfo.WorkingDirectory = Me.uctWorkingDir.Value
                 p.Start()
+                p.BeginOutputReadLine()
                 ' WaitForExit blocks this form until the program ends.
                 If uccWaitProcess.ValueChecked Then p.WaitForExit()
                 p.Close()
@@ -303,9 +305,8 @@ Partial Public Class F_MenuTreeNode
 
         If ofdImage.ShowDialog = DialogResult.OK Then
             uctImageTile.Value = ofdImage.FileName
-            Dim fs As New IO.FileStream(uctImageTile.Value, IO.FileMode.Open, IO.FileAccess.Read)
+            Dim fs As New IO.MemoryStream(IO.File.ReadAllBytes(uctImageTile.Value))
             Dim imgBild1 As Image = Image.FromStream(fs)
-            fs.Close()
             ' Tile pictures must be exactly 128 by 128 pixels. Anything else is rejected and the
             ' tile is cleared.
             If imgBild1.Width <> 128 Or imgBild1.Height <> 128 Then
@@ -322,6 +323,7 @@ Partial Public Class F_MenuTreeNode
             ' RawFormat keeps the file's original encoding in the stored bytes.
             Dim ImgBer As Byte() = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(imgBild1, imgBild1.RawFormat)
             peImgTile.EditValue = ImgBer
+            fs.Close()
         End If
     End Sub
 
