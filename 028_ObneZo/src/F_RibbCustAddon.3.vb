@@ -334,6 +334,7 @@ Partial Public Class F_RibbCustAddon
                 proc.StartInfo.RedirectStandardOutput = True
                 proc.StartInfo.WorkingDirectory = uctWorkingDir.Value
                 proc.Start()
+                proc.BeginOutputReadLine()
                 If uccWaitProcess.ValueChecked Then proc.WaitForExit()
                 ' Close frees the process handle only. The started program keeps running.
                 proc.Close()
