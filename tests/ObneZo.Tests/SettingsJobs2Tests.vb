@@ -190,6 +190,50 @@ Public Class SettingsJobs2Tests
     End Sub
 
     <Fact>
+    Public Sub CustomNavigation_ANodeDeletedFromTheTree_TakesItsSubNodesOfEveryLevelWithIt()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET CUSTOM_NODE_EDIT = 1 WHERE ID = 1")
+        LanreTo.C_AppSettings.LoadSettings(False)
+        ' A group with a node, its sub-node and that one's sub-node, as the group and node dialogs write them.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO CUSTOM_MENU (NODE_TAG, GROUP_TAG, TEXT) VALUES (NULL, N'CG01', N'Eigene Listen')")
+        Dim parent As String = "NULL"
+        For Each n In {"CN01_CG01|Offene Posten", "CN01_CN01_CG01|Kunden", "CN01_CN01_CN01_CG01|Bonn"}
+            Dim p = n.Split("|"c)
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO CUSTOM_MENU (NODE_TAG, GROUP_TAG, ID_PARENT, TEXT, IS_ROOT) VALUES (N'" & p(0) & "', N'CG01', " & parent & ", N'" & p(1) & "', " & If(parent = "NULL", 1, 0) & ")")
+            parent = DorlaVex.C_Data.Table("SELECT ID FROM CUSTOM_MENU WHERE NODE_TAG = N'" & p(0) & "'").Rows(0)(0).ToString
+        Next
+        For Each t In {"CG01", "CN01_CG01", "CN01_CN01_CG01", "CN01_CN01_CN01_CG01"}
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO ACL_TREEVIEW (TREEVIEW, LESEN_0, SCHREIBEN_0, LESEN_1, SCHREIBEN_1, LESEN_2, SCHREIBEN_2, LESEN_3, SCHREIBEN_3, LESEN_4, SCHREIBEN_4) VALUES (N'" & t & "', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)")
+            DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS_TREEVIEW (ID_USERS, TREEVIEW, LESEN, SCHREIBEN) VALUES (1, N'" & t & "', 1, 1)")
+        Next
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes") ' the deletion confirmed
+        Try
+            Dim failures = InMainWindow(Function(f)
+                                            ImportJobsTests.FocusNode(f, "CN01_CG01")
+                                            f.GetType().GetMethod("DeleteTlNode", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                            Return New List(Of String)
+                                        End Function)
+            Assert.Empty(failures)
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        Assert.Equal("", String.Join(",", DorlaVex.C_Data.Table("SELECT NODE_TAG FROM CUSTOM_MENU WHERE NODE_TAG IS NOT NULL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub StartModule_OnlyAGroupStored_TheMainWindowOpensOnThatGroupsFirstNode()
+        DorlaVex.C_Data.ExecuteSQL("UPDATE USERS SET INIT_MODULE = N'GR_ADR' WHERE ID = 1")
+        Dim group As String = "", node As String = ""
+        Dim failures = InMainWindow(Function(f)
+                                        group = CStr(Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc").ActiveGroup.Tag)
+                                        node = CStr(Field(Of DevExpress.XtraTreeList.TreeList)(f, "nbc_tl").FocusedNode.Tag)
+                                        Return New List(Of String)
+                                    End Function)
+        Assert.Empty(failures)
+        Assert.Equal("GR_ADR", group)
+        Assert.Equal("ADR", node)
+    End Sub
+
+    <Fact>
     Public Sub ProductsCatalogue_AProductSavedFromItsNode_ATakenNumberRefused()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Brennholz', 1)")
         Dim refused As String = "", proposed As String = "", reread As String = ""
