@@ -920,7 +920,7 @@ Public Class c_mdiRun
         Return Not IsNothing(objForm)
     End Function
 
-    Public Shared Function RunF_Import_Vertrag(ByRef pMainForm As Object, pFileName As String, bolRefresh As Boolean) As F_Import_Vertrag
+    Public Shared Function RunF_Import_Vertrag(ByRef pMainForm As Object, pFileName As String, ByRef bolRefresh As Boolean) As F_Import_Vertrag
         Dim strFormNameParent As String
         Dim frmF_Import_Vertrag As F_Import_Vertrag = Nothing
         Dim objImpVertrag As C_ImpVertrag
@@ -938,7 +938,7 @@ Public Class c_mdiRun
             ' C_ImpVertrag reads the file before any window exists. A file whose data set has no
             ' VERTRAG_KOPF table is moved aside and no form is opened.
             If Not objImpVertrag.dsVertrag.Tables.Contains("VERTRAG_KOPF") Then
-                C_MssgBox.Meldung("FE-G1-53'{" + pFileName + "}", ucMssgBoxTyp.ThrowError, "", "")
+                C_MssgBox.Meldung("FE-G1-53{" + pFileName + "}", ucMssgBoxTyp.ThrowError, "", "")
                 Try
                     ' Worked example: for "C:\in\v1.xml" the last backslash is at position 6, so
                     ' Left gives "C:\in\" and Mid gives "\v1.xml". The result is
@@ -1503,7 +1503,7 @@ Public Class c_mdiRun
         Dim objForm As Object = c_mdi.MDIFormGet("F_Zeiterfassung" + pIdLieferschein.ToString(), pIdLieferschein)
 
         If Not IsNothing(objForm) Then
-            Meldung("FE-GL-91{" & C_Data.Table("SELECT NUMMER FROM CIM_KOPF WHERE ID = " & pIdLieferschein).Rows(0)(0).ToString() & "}", ucMssgBoxTyp.ThrowError, "", "")
+            Meldung("FE-GL-91{" & C_Data.Table("SELECT ID FROM ZEIT_ERFASSUNG WHERE ID = @ID", {C_Data.ParBindInt32("@ID", pIdLieferschein)}).Rows(0)(0).ToString() & "}", ucMssgBoxTyp.ThrowError, "", "")
             CallByName(objForm, "bringtofront", CallType.Method)
         End If
 
@@ -1810,7 +1810,7 @@ Public Class c_mdiRun
             frmF_Email = New F_VersandMail() With {
                 .MdiParent = MdiParentForm()
             }
-            ' Registration and closing the wait dialog happen only when RunMDI returns True.
+            ' Registration happens only when RunMDI returns True; the wait dialog is closed either way.
             If frmF_Email.RunMDI(pSelIds) = True Then
                 NewMDI = frmF_Email.Handle
                 c_mdi.MDIAdd(NewMDI, "F_VersandMail", c_SharedData.ID_User, strFormNameParent)
@@ -1818,6 +1818,8 @@ Public Class c_mdiRun
                     WaitFormDialog.CloseForm()
                     frmF_Email.BringToFront()
                 End If
+            ElseIf pMainForm IsNot Nothing Then
+                WaitFormDialog.CloseForm()
             End If
         End If
         Return frmF_Email
@@ -1870,6 +1872,7 @@ Public Class c_mdiRun
                     frmF_AI_AnalyzeData.BringToFront()
                 End If
             Else
+                If pMainForm IsNot Nothing Then WaitFormDialog.CloseForm()
                 Return Nothing
             End If
         Else
