@@ -254,6 +254,24 @@ Public Class ImportJobsTests
         Assert.Equal("V-IMP-1", DorlaVex.C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF").Rows(0)(0).ToString)
     End Sub
 
+    <Fact>
+    Public Sub IMPORTVERTRAG_FileWithoutAContractHead_IsRefused_AndTheListIsRefreshed()
+        Dim file As String = VertragFile()
+        System.IO.File.WriteAllText(file, "<VERTRAG><VERTRAG_MENGEN><Vertrag_Id>1</Vertrag_Id><BEZEICHNUNG>Fichte</BEZEICHNUNG></VERTRAG_MENGEN></VERTRAG>")
+        InMainWindow(
+            Sub(f)
+                FocusNode(f, "IMPORTVERTRAG")
+                ' A file that comes after the list was read is listed once Einlesen refreshes the list.
+                System.IO.File.WriteAllText(Path.Combine(_dir, "PFAD_VERTRAG", "V2.xml"), "<VERTRAG></VERTRAG>")
+                Messages()
+                ReadIn(f, file)
+                Assert.Contains("FE-G1-53", Messages())
+                Assert.Empty(Application.OpenForms.OfType(Of Global.ObneZo.F_Import_Vertrag)())
+                Assert.Contains("V2.xml", Listed(f, "ID").Select(Function(x) Path.GetFileName(x)))
+            End Sub)
+        Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM VERTRAG_KOPF").Rows.Count)
+    End Sub
+
     ' A mobile recorder's list: its head (name, date, state, UUID) and two logs (type 1: species, count, volume).
     Private Function NgFile() As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
