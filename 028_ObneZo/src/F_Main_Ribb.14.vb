@@ -392,15 +392,8 @@ Partial Public Class F_Main_Ribb
         Dim oldPm As PopupMenu = TryCast(bbiBearbeitenQuick.DropDownControl, PopupMenu)
         bbiBearbeitenQuick.DropDownControl = lpm
         If oldPm IsNot Nothing AndAlso oldPm IsNot lpm Then
-            Dim oldItems As New List(Of BarItem)
-            For Each lnk As BarItemLink In oldPm.ItemLinks
-                oldItems.Add(lnk.Item)
-            Next
+            CalneRio.C_Menu.DisposeItems(oldPm.ItemLinks, AddressOf bbiBearbeitenQuick_ItemClick)
             oldPm.Dispose()
-            For Each oldItem As BarItem In oldItems
-                RemoveHandler oldItem.ItemClick, AddressOf bbiBearbeitenQuick_ItemClick
-                oldItem.Dispose()
-            Next
         End If
 
     End Sub
