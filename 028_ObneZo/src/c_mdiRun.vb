@@ -1503,7 +1503,7 @@ Public Class c_mdiRun
         Dim objForm As Object = c_mdi.MDIFormGet("F_Zeiterfassung" + pIdLieferschein.ToString(), pIdLieferschein)
 
         If Not IsNothing(objForm) Then
-            Meldung("FE-GL-91{" & C_Data.Table("SELECT ID FROM ZEIT_ERFASSUNG WHERE ID = @ID", {C_Data.ParBindInt32("@ID", pIdLieferschein)}).Rows(0)(0).ToString() & "}", ucMssgBoxTyp.ThrowError, "", "")
+            Meldung("FE-GL-91{" & pIdLieferschein.ToString() & "}", ucMssgBoxTyp.ThrowError, "", "")
             CallByName(objForm, "bringtofront", CallType.Method)
         End If
 
