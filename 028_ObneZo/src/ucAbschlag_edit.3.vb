@@ -42,11 +42,23 @@ Partial Public Class ucAbschlag_edit
 
         End Select
     End Sub
+    Private fntBold As System.Drawing.Font
+
+    Private Sub ucAbschlag_edit_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If fntBold IsNot Nothing Then fntBold.Dispose()
+        fntBold = Nothing
+    End Sub
+
     Private Sub gvMain_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles gvMain.CustomDrawCell
         ' A row without ID_T_ABSCHLAG is drawn bold in every column.
         If gvMain.GetDataRow(e.RowHandle)("ID_T_ABSCHLAG").ToString = "" Then
             With DirectCast(e.Cell, Grid.ViewInfo.GridCellInfo).Appearance
-                .Font = New System.Drawing.Font(.Font.FontFamily, .Font.Size, FontStyle.Bold)
+                If fntBold Is Nothing OrElse fntBold.Name <> .Font.Name OrElse fntBold.Size <> .Font.Size Then
+                    Dim fntNew As New System.Drawing.Font(.Font.FontFamily, .Font.Size, FontStyle.Bold)
+                    If fntBold IsNot Nothing Then fntBold.Dispose()
+                    fntBold = fntNew
+                End If
+                .Font = fntBold
             End With
         End If
         Select Case e.Column.Name
