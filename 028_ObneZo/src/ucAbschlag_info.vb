@@ -201,7 +201,7 @@ Public Class ucAbschlag_info
     End Sub
 
     Private Sub lueModeleAbschlag_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles lueModeleAbschlag.KeyDown
-        If e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Then
+        If (e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) AndAlso Not lueModeleAbschlag.Properties.ReadOnly Then
             sender.EditValue = Nothing
             ' Delete or Backspace clears the model by storing 0, then runs the same recalculation
             ' as a selection.
