@@ -17,7 +17,7 @@ Public Class ucAngebotAbschlag_info
         ' save and tax recalculation in lueModeleAbschlag_EditValueChanged.
         bolLoad = True
         RefreshData(ID_Kopf)
-        ' ReadOnly only blocks picking a model. The grid is already non-editable from the
+        ' ReadOnly only blocks picking or clearing a model. The grid is already non-editable from the
         ' designer.
         lueModeleAbschlag.Properties.ReadOnly = _bolReadOnly
         bolLoad = False
@@ -179,7 +179,7 @@ Public Class ucAngebotAbschlag_info
 
     Private Sub lueModeleAbschlag_KeyDown(sender As Object, e As KeyEventArgs) Handles lueModeleAbschlag.KeyDown
         ' Key codes 46 and 8 are Delete and Backspace. Saving model 0 clears the surcharge model.
-        If e.KeyCode = 46 Or e.KeyCode = 8 Then
+        If (e.KeyCode = 46 Or e.KeyCode = 8) And Not lueModeleAbschlag.Properties.ReadOnly Then
             sender.EditValue = Nothing
             C_Abschlag.SaveAngebotAbschlag(ID_Kopf, 0)
             C_Angebot.MakeTaxes(ID_Kopf)
