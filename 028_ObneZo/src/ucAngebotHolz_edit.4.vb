@@ -84,7 +84,7 @@ Partial Public Class ucAngebotHolz_edit
                 Dim info As GridHitInfo
                 info = gvMain.CalcHitInfo(e1.Location)
                 If info.InRow OrElse info.InRowCell Then
-                    If Not info.Column Is Nothing Then
+                    If Not info.Column Is Nothing AndAlso Convert.ToString(gvMain.GetRowCellValue(info.RowHandle, "ID_ANGEBOT_HOLZ_ABSCHLAG")) = "" Then
                         Select Case info.Column.FieldName
                             Case "MWST"
                                 GridHelp_MWST(info.RowHandle)
@@ -220,10 +220,10 @@ Partial Public Class ucAngebotHolz_edit
     End Sub
     Private Sub bbiPreiseLoschen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPreiseLoschen.ItemClick
         Dim rowHandle As Integer
-        For i As Integer = 0 To gvMain.RowCount - 1
-            ' Visible indexes are mapped to handles so that sorting and grouping are respected.
-            ' Surcharge rows keep their prices.
-            rowHandle = gvMain.GetRowHandle(i)
+        For i As Integer = 0 To gvMain.DataRowCount - 1
+            ' Data row handles run from 0 to DataRowCount - 1, so group rows are skipped and rows
+            ' in collapsed groups are included. Surcharge rows keep their prices.
+            rowHandle = i
             If gvMain.GetRowCellValue(rowHandle, "ID_ANGEBOT_HOLZ_ABSCHLAG").ToString = "" Then
                 gvMain.SetRowCellValue(rowHandle, gvMain.Columns("PREIS_EINH"), 0)
                 gvMain.SetRowCellValue(rowHandle, gvMain.Columns("PREIS"), 0)
