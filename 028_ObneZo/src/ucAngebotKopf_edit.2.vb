@@ -102,11 +102,11 @@ Partial Public Class ucAngebotKopf_edit
                         ucnSkontoTage2.Value = tblPreise.Rows(0).Item("SKONTOTAGE2").ToString
 
                     End If
+                    ' The price category comes from the customer's address row.
+                    Me.uchKatPreise.ValueID = tblPreise.Rows(0).Item("ID_T_KAT_PREISE").ToString
+                    Me.uchKatPreise.Value = tblPreise.Rows(0).Item("T_KAT_PREISE_KURZ").ToString
+                    Me.uchKatPreise.ValueLong = tblPreise.Rows(0).Item("T_KAT_PREISE_LANG").ToString
                 End If
-                ' The price category comes from the customer's address row.
-                Me.uchKatPreise.ValueID = tblPreise.Rows(0).Item("ID_T_KAT_PREISE").ToString
-                Me.uchKatPreise.Value = tblPreise.Rows(0).Item("T_KAT_PREISE_KURZ").ToString
-                Me.uchKatPreise.ValueLong = tblPreise.Rows(0).Item("T_KAT_PREISE_LANG").ToString
                 tblPreise = Nothing
 
                 ' The default invoice type is used only when the contract supplied none.
