@@ -212,7 +212,7 @@ Partial Public Class ucAngebotKopf_edit
     Private Sub bbiWeiter_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiWeiter.ItemClick
         ' The flag is set before Close so that it is already true while the form closes.
         bolWeiter = True
-        CType(Parent, XtraForm).Close()
+        CType(ParentForm, XtraForm).Close()
 
     End Sub
 
