@@ -57,7 +57,7 @@ Public Class ucAngebotKopf_info
                 Case "DATUM_VON"
                     myText = String.Format("{0}" & myStr.Item("1921") & " <b>{1}</b><br>", myText, to_string(r(i).ToString(), "dd.MM.yyyy"))
                 Case "DATUM_BIS"
-                    myText = String.Format("{0}" & myStr.Item("1919") & " <b>{1}</b><br>", myText, to_string(r(i).ToString(), "dd.MM.yyyy"))
+                    myText = String.Format("{0}" & myStr.Item("1922") & " <b>{1}</b><br>", myText, to_string(r(i).ToString(), "dd.MM.yyyy"))
                 Case "DATUM_NETTO"
                     myText = String.Format("{0}" & myStr.Item("1917") & " <b>{1}</b><br>", myText, to_string(r(i).ToString(), "dd.MM.yyyy"))
                 Case "DATUM_SKONTO1"
