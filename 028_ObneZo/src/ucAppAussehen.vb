@@ -231,11 +231,13 @@ Public Class ucAppAussehen
         '####
         '#### Font
         strSQL = ""
-        For Each item As FontFamily In New Text.InstalledFontCollection().Families
-            strSQL &= If(strSQL = "", "", " UNION ALL ") &
-                    " Select '" & item.Name & "' ID, '" &
-                          item.Name & "' KURZ "
-        Next
+        Using fontCollection As New Text.InstalledFontCollection()
+            For Each item As FontFamily In fontCollection.Families
+                strSQL &= If(strSQL = "", "", " UNION ALL ") &
+                        " Select '" & item.Name & "' ID, '" &
+                              item.Name & "' KURZ "
+            Next
+        End Using
         If Not strSQL = "" Then
             LanviVo.C_Comm.uchSQL(uchGridFont, strSQL)
             LanviVo.C_Comm.uchSQL(uchRibbonFont, strSQL)
