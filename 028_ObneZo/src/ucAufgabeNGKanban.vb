@@ -119,9 +119,11 @@ Public Class ucAufgabeNGKanban
     End Property
 
     Private Function GetGroupId(pItem As AufgabeNGItem) As Integer
-        ' Items without an id land in column 0, which IsGroupActive never accepts for drops or new
-        ' items.
-        Return (If(Me._groupBy = AufgabeNGViewType.Priority, pItem.PriorityId, pItem.StatusId)).GetValueOrDefault(GROUP_OHNE)
+        ' Items without an id, or with an id missing from the lookup list, land in column 0, which
+        ' IsGroupActive never accepts for drops or new items.
+        Dim groupId As Integer = (If(Me._groupBy = AufgabeNGViewType.Priority, pItem.PriorityId, pItem.StatusId)).GetValueOrDefault(GROUP_OHNE)
+
+        Return If(Me.GroupLookup.Any(Function(x) x.Id = groupId), groupId, GROUP_OHNE)
     End Function
 
     Private Function GetOtherLookup(pItem As AufgabeNGItem) As AufgabeNGLookupItem
