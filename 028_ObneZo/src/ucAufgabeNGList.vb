@@ -581,11 +581,16 @@ Public Class ucAufgabeNGList
 
   Private Sub BuildFilterMenu(pMenu As DevExpress.XtraBars.PopupMenu, pLookup As List(Of AufgabeNGLookupItem), pGroupIndex As Integer)
 
+    Dim oldItems As List(Of DevExpress.XtraBars.BarItem) = pMenu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item).ToList()
     pMenu.ItemLinks.Clear()
+    For Each oldItem In oldItems
+      oldItem.Dispose()
+    Next
+    Dim currentId As Integer? = If(pGroupIndex = FILTER_GROUP_STATUS, _statusId, _priorityId)
 
 
     ' "Alle": alle Eintraege, ganz ohne Bedingung
-    Dim miAlle As New DevExpress.XtraBars.BarCheckItem(barManager, True)
+    Dim miAlle As New DevExpress.XtraBars.BarCheckItem(barManager, Not currentId.HasValue)
     miAlle.Caption = CStr(colString("2010"))
     ' The same GroupIndex makes the entries of one menu exclusive; status and priority use
     ' different indexes so they do not uncheck each other.
@@ -598,7 +603,7 @@ Public Class ucAufgabeNGList
     ' Weitere Eintraege kommen aus dem Lookup
     Dim addSeparator As Boolean = True
     For Each li In pLookup.Where(Function(x) Not x.Unzulassig)
-      Dim mi As New DevExpress.XtraBars.BarCheckItem(barManager, False)
+      Dim mi As New DevExpress.XtraBars.BarCheckItem(barManager, currentId.HasValue AndAlso currentId.Value = li.Id)
       mi.Caption = li.Caption
       mi.GroupIndex = pGroupIndex
       mi.Tag = li.Id
