@@ -598,9 +598,11 @@ If(IsFilter, "1", "0") & " IST_FILTER")
 
                                       End Sub
         Dim IsSelectAll As Boolean = False
+        Dim hookedForms As New HashSet(Of Object)
         AddHandler chk.Popup, Sub(s As Object, e As EventArgs)
                                   Dim editor As CheckedPopupContainerForm = TryCast(TryCast(s, IPopupControl).PopupWindow, CheckedPopupContainerForm)
                                   Dim checkedListBox = TryCast(editor.ActiveControl, DevExpress.XtraEditors.CheckedListBoxControl)
+                                  If Not hookedForms.Add(editor) Then Return
                                   ' Delete unchecks every item one by one. When nothing is left,
                                   ' the ItemCheck rule ticks '*' again.
                                   AddHandler editor.KeyDown, Sub(s1 As Object, e1 As KeyEventArgs)
@@ -936,13 +938,14 @@ If(IsFilter, "1", "0") & " IST_FILTER")
         Return bErr
     End Function
     ''' <summary>
-    ''' Stops at the first row with an empty DATATYPE. Group rows have no DataRow and are skipped.
+    ''' Stops at the first row with an empty DATATYPE. Data row handles run from 0 to
+    ''' DataRowCount - 1, so rows in collapsed groups are checked too.
     ''' </summary>
     Public Function ValidGrid() As Boolean
         Dim validRows As Boolean = True
         gvJALVEVIA.CloseEditor()
-        For c As Integer = 0 To gvJALVEVIA.RowCount - 1
-            Dim rowIndex As Integer = gvJALVEVIA.GetRowHandle(c)
+        For c As Integer = 0 To gvJALVEVIA.DataRowCount - 1
+            Dim rowIndex As Integer = c
             If gvJALVEVIA.GetDataRow(rowIndex) Is Nothing Then Continue For
             Dim validRow As Boolean = ValidDataRow(rowIndex)
             If Not validRow Then validRows = validRow : Exit For
