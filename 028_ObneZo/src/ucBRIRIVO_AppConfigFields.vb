@@ -275,6 +275,7 @@ Public Class ucBRIRIVO_AppConfigFields
             If i > startIndex Then
                 If i > 0 Then
                     If CBool(_dtFields.Rows(i - 1).Item("ZEILENUMBRUCH")) Then
+                        iR = CInt(_dtFields.Rows(i - 1).Item("POSITION")) + 1
                         _dtFields.Rows(i).Item("POSITION") = iR
                     Else
                         iR = CInt(_dtFields.Rows(i - 1).Item("POSITION"))
