@@ -574,10 +574,16 @@ Public Class ucBRIRIVO_AppConfig_Vertrag
                                                    End Sub
 
         Dim bolInItemCheck As Boolean = False
+        Dim hookedPopupForms As New HashSet(Of Object)
         AddHandler DirectCast(esecoe, DevExpress.XtraEditors.Repository.RepositoryItemPopupBase).Popup,
             Sub(s As Object, e As EventArgs)
                 Dim popupForm As DevExpress.XtraEditors.Popup.CheckedPopupContainerForm = TryCast(TryCast(s, DevExpress.Utils.Win.IPopupControl).PopupWindow, DevExpress.XtraEditors.Popup.CheckedPopupContainerForm)
                 Dim checkedList As DevExpress.XtraEditors.CheckedListBoxControl = TryCast(popupForm.ActiveControl, DevExpress.XtraEditors.CheckedListBoxControl)
+                ' The handlers below are attached only once per popup form.
+                If Not hookedPopupForms.Add(popupForm) Then
+                    Exit Sub
+                End If
+                AddHandler popupForm.Disposed, Sub(sd As Object, ed As EventArgs) hookedPopupForms.Remove(sd)
                 ' The Delete key unchecks every item in the list.
                 AddHandler popupForm.KeyDown,
                     Sub(s1 As Object, e1 As KeyEventArgs)
@@ -682,11 +688,11 @@ Public Class ucBRIRIVO_AppConfig_Vertrag
                 If isMenge Then
                     result = ucFieldMengeDetail.GetLinebreak(FieldId)
                 ElseIf isPreis Then
-                    result = ucFieldPreisDetail.GetRownumber(FieldId)
+                    result = ucFieldPreisDetail.GetLinebreak(FieldId)
                 ElseIf isEudr And ExistEudr Then
-                    result = ucFieldEudrDetail.GetRownumber(FieldId)
+                    result = ucFieldEudrDetail.GetLinebreak(FieldId)
                 ElseIf isCert And ExistCert Then
-                    result = ucFieldCertDetail.GetRownumber(FieldId)
+                    result = ucFieldCertDetail.GetLinebreak(FieldId)
                 ElseIf ucFieldDetail Is Nothing Then
                 Else
                     result = ucFieldDetail.GetLinebreak(FieldId)
@@ -695,11 +701,11 @@ Public Class ucBRIRIVO_AppConfig_Vertrag
                 If isMenge Then
                     result = ucFieldMengeOverview.GetLinebreak(FieldId)
                 ElseIf isPreis Then
-                    result = ucFieldPreisOverview.GetRownumber(FieldId)
+                    result = ucFieldPreisOverview.GetLinebreak(FieldId)
                 ElseIf isEudr And ExistEudr Then
-                    result = ucFieldEudrOverview.GetRownumber(FieldId)
+                    result = ucFieldEudrOverview.GetLinebreak(FieldId)
                 ElseIf isCert And ExistCert Then
-                    result = ucFieldCertOverview.GetRownumber(FieldId)
+                    result = ucFieldCertOverview.GetLinebreak(FieldId)
                 Else
                     result = ucFieldOverview.GetLinebreak(FieldId)
                 End If
