@@ -197,7 +197,7 @@ Partial Public Class ucBRIRIVO_ControlsAN
             Else
                 uctGeoPositionLat.Value = ""
                 uctGeoPositionLong.Value = ""
-                If rowData("LATITUDE").ToString <> "" Or rowData("LONGITUDE").ToString <> "" Then
+                If rowData("LATITUDE").ToString <> "" AndAlso rowData("LONGITUDE").ToString <> "" Then
                     ' Coordinates are converted from the row's own SRID into WGS84; the converter
                     ' is built with the STANDART_SRID app setting. An empty result leaves both
                     ' fields blank.
