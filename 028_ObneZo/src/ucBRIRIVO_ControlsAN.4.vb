@@ -81,6 +81,7 @@ Partial Public Class ucBRIRIVO_ControlsAN
 
             End If
         End If
+        f.Dispose()
 
     End Sub
 
