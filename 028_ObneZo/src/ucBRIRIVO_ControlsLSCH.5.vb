@@ -318,11 +318,11 @@ Partial Public Class ucBRIRIVO_ControlsLSCH
                         Else
                             Dim myCnt() As Control = Me.Controls.Find(aryC(i2 + 1), True)
                             If myCnt.Length Then
+                                myCnt(0).Focus()
                                 If ctf(myCnt(0)) Then
                                     CursorSteuerung(Action)
                                     Return 1
                                 End If
-                                myCnt(0).Focus()
                                 isLast = True
                                 Exit For
                             End If
