@@ -232,7 +232,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
 
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To gvVermData.DataRowCount - 1
-                    If AllowEditColumns("ID_ADR", i) Then
+                    If AllowEditColumns("ADR_NUMMER", i) Then
                         Dim katAdressID As Integer = CInt(gvVermData.GetDataRow(i).Item("T_KAT_ADRESS_ID").ToString)
                         ' The billing rows are ordered by ID, so the lowest one for the row's
                         ' address category wins.
