@@ -67,7 +67,7 @@ Partial Public Class ucBRIRIVO_ControlsTA
 
         Me.uchAuftrag.ValueID = FillValues(IsRefresh, dr("ID_AUFTRAG_KOPF").ToString, Me.uchAuftrag.ValueID)
         Me.uchAuftrag.Value = FillValues(IsRefresh, dr("AUFTRAG_KOPF_NUMMER").ToString, Me.uchAuftrag.Value)
-        Me.uchAuftrag.ValueLong = FillValues(IsRefresh, dr("AUFTRAG_KOPF_NAME").ToString, Me.uchAuftrag.Value)
+        Me.uchAuftrag.ValueLong = FillValues(IsRefresh, dr("AUFTRAG_KOPF_NAME").ToString, Me.uchAuftrag.ValueLong)
 
         Me.uctVertragKVNr.Value = FillValues(IsRefresh, dr("LIEFERANT_VERTRAG_NR").ToString, Me.uctVertragKVNr.Value)
 
@@ -81,7 +81,7 @@ Partial Public Class ucBRIRIVO_ControlsTA
 
         Me.uctLieferantenProjekt.Value = FillValues(IsRefresh, dr("LIEFERANT_PROJEKT_NR").ToString, Me.uctLieferantenProjekt.Value)
         Me.ucnLagerZu.Value = FillValues(IsRefresh, dr("LAGER_ZU_ABGANG").ToString, Me.ucnLagerZu.Value)
-        Me.uctLagerBezeichnung.Value = FillValues(IsRefresh, dr("LAGERBEZEICHNUNG").ToString, Me.ucnLagerZu.Value)
+        Me.uctLagerBezeichnung.Value = FillValues(IsRefresh, dr("LAGERBEZEICHNUNG").ToString, Me.uctLagerBezeichnung.Value)
 
         ' The date is passed as the raw column object, not as a string, so FillValues gets the
         ' value itself or DBNull.
