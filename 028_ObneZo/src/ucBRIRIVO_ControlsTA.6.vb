@@ -267,7 +267,7 @@ Partial Public Class ucBRIRIVO_ControlsTA
                 For i = 0 To dtAuswahl.Rows.Count - 1
                     ' ValueID receives the whole ID list from the dialog, not a single ID.
                     uchAbfOrt.ValueID = strID
-                    uchAbfOrt.Value = dtAuswahl.Rows(i)("LAGER") & IIf(i = dtAuswahl.Rows.Count - 1, "", ", ")
+                    uchAbfOrt.Value = If(i = 0, "", uchAbfOrt.Value) & dtAuswahl.Rows(i)("LAGER") & IIf(i = dtAuswahl.Rows.Count - 1, "", ", ")
                 Next
                 dtAuswahl = Nothing
             End If
