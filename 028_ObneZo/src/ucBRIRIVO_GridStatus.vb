@@ -345,10 +345,11 @@ Public Class ucBRIRIVO_GridStatus
                             If (System.IO.File.Exists(eml_filepath)) Then
                                 System.IO.File.Delete(eml_filepath)
                             End If
-                            Dim fs As New System.IO.FileStream(eml_filepath, System.IO.FileMode.Create,
+                            Using fs As New System.IO.FileStream(eml_filepath, System.IO.FileMode.Create,
                                                                System.IO.FileAccess.Write)
-                            fs.Write(emlFile, 0, emlFile.Length)
-                            fs.Close()
+                                fs.Write(emlFile, 0, emlFile.Length)
+                                fs.Close()
+                            End Using
                             C_PrintXtra.OpenFile(eml_filepath)
                             _bolOpened = True
                         Catch ex As Exception
