@@ -155,7 +155,7 @@ Public Class ucBRIRIVO_Signature
     End Function
 
     Private Sub gvEUDR_DoubleClick(sender As Object, e As EventArgs) Handles gvData.DoubleClick
-        If gvData.FocusedRowHandle >= 0 AndAlso Me.ActionEdit Then Me.RefreshData(Nothing)
+        If gvData.FocusedRowHandle >= 0 Then Me.ActionEdit()
     End Sub
 
     Private Sub SetColumn()
