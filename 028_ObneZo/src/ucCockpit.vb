@@ -65,8 +65,10 @@ Public Class ucCockpit
         End If
 
         Do
+            Application.DoEvents()
         Loop While wwCockpit.IsInitializing
         Do
+            Application.DoEvents()
         Loop While wwCockpit.IsLoading
         Application.DoEvents()
         WaitFormDialog.CloseForm()
