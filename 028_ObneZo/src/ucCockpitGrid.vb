@@ -159,6 +159,7 @@ Public Class ucCockpitGrid
                             Me.gvData.EndUpdate()
                         End If
                     End If
+                    fNewGridFnt.Dispose()
                 End With
             End If
         End If
