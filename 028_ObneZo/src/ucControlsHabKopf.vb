@@ -428,6 +428,7 @@ Public Class ucControlsHabKopf
             uchVertrag.Value = mTable.Rows(0)("NUMMER")
             uchVertrag.ValuePressCtrlOK = "ID"
         End If
+        mVertrag.Dispose()
     End Sub
     Private Sub uchVertrag_ValueChanged() Handles uchVertrag.ValueChanged
         If uchVertrag.ValueID <> "" Then
