@@ -202,7 +202,7 @@ Partial Public Class ucGridTaAssitent
         ' MaxMenge. The question is asked only once (bol_D). If it is declined, bol_Aggr stays
         ' False and no later row is topped up.
         For i As Integer = 0 To dtTA.Rows.Count - 1
-            If ID_BmKopf = dtTA.Rows(i).Item("ID_BEREITSMELDUNG") AndAlso CDec(dtTA.Rows(i).Item("MENGE")) < MengeTrans Then
+            If ID_BmKopf = CInt("0" & dtTA.Rows(i).Item("ID_BEREITSMELDUNG").ToString) AndAlso CDec(dtTA.Rows(i).Item("MENGE")) < MengeTrans Then
                 If bol_Aggr OrElse (Not bol_D AndAlso C_MssgBox.Meldung("SI-LG-03", ucMssgBoxTyp.YesNo, "", "") = MsgBoxResult.Yes) Then
                     bol_Aggr = True
                     Dim dif As Decimal = 0
