@@ -106,6 +106,7 @@ Partial Public Class ucGridTaAssitent
         c = From x As DataRow In dtTA
             Where x.Field(Of String)("TYP") = "BM"
         Dim groupedByBM = From liefer In c
+                          Where liefer.Field(Of Decimal?)("MENGE").HasValue
                           Group liefer By ID_Bm = liefer.Field(Of String)("ID_BEREITSMELDUNG") Into g = Group
                           Select New With {.BmId = ID_Bm, .SumMenge = g.Sum(Function(transp) transp.Field(Of Decimal)("MENGE"))}
         For Each obj In groupedByBM.ToList
