@@ -360,8 +360,10 @@ Partial Public Class ucGridTaAssitent
                                 gvTransAuft.SetRowCellValue(idx, "ID_ANLIEFERBESTAETIGUNG", DBNull.Value)
                             End If
                         Else
-                            ' A row value without "-" gives an empty key here.
-                            If Mid(gvTransAuft.GetRowCellValue(idx, "GRUPPIERUNG"), 1, InStr(gvTransAuft.GetRowCellValue(idx, "GRUPPIERUNG"), "-")) = gruppieService Then
+                            ' The row key is built the same way as the key above.
+                            Dim rowGruppe As String = gvTransAuft.GetRowCellValue(idx, "GRUPPIERUNG").ToString
+                            If InStr(rowGruppe, "-") Then rowGruppe = Mid(rowGruppe, 1, InStr(rowGruppe, "-"))
+                            If rowGruppe = gruppieService Then
                                 gvTransAuft.SetRowCellValue(idx, "ID_ANLIEFERBESTAETIGUNG", e.Value)
                             Else
                                 If gvTransAuft.GetDataRow(idx)("ID_ANLIEFERBESTAETIGUNG").ToString = e.Value.ToString Then
