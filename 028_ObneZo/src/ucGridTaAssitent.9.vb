@@ -75,8 +75,8 @@ Partial Public Class ucGridTaAssitent
             If e.Column.FieldName = "ID_ANLIEFERBESTAETIGUNG" Then
                 ' Sorting uses the displayed text, so lookup values are ordered by caption rather
                 ' than by stored ID.
-                Dim v1 As Object = view.GetRowCellDisplayText(e.ListSourceRowIndex1, e.Column)
-                Dim v2 As Object = view.GetRowCellDisplayText(e.ListSourceRowIndex2, e.Column)
+                Dim v1 As Object = view.GetRowCellDisplayText(view.GetRowHandle(e.ListSourceRowIndex1), e.Column)
+                Dim v2 As Object = view.GetRowCellDisplayText(view.GetRowHandle(e.ListSourceRowIndex2), e.Column)
                 ' Only this column gets a custom result. All other columns keep the grid's default
                 ' sort.
                 e.Handled = True
