@@ -502,7 +502,7 @@ Public Class ucHabCtrlKopf
             uchVertrag.ValuePressCtrlOK = "ID"
             dt = Nothing
         End If
-
+        F.Dispose()
     End Sub
 
     Private Sub uchVertrag_ValueChanged() Handles uchVertrag.ValueChanged
