@@ -102,19 +102,19 @@ Partial Public Class ucHabHDS
         ' Diameters must not rise along a stack, so the head holds the largest. For an existing
         ' head, warn if any member is thicker. New heads have no members yet and are not checked.
         If PrevIsStacked And Not newitem Then  '1 Put everything <= DM in KLST (max U-Durchm)
-            sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND ID_HAB_KLST = {Id_HDS} AND ID <> {Id_HDS} AND DM > " & CDec(ucnDm.Value)
+            sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND ID_HAB_KLST = {Id_HDS} AND ID <> {Id_HDS} AND DM > " & to_decimal(ucnDm.Value).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         ElseIf KlstIsStacked Then
             ' A follow-up item is compared with the head and with the members entered before it
             ' (lower ID). Warn if any of them is thinner.
             If newitem Then '2 Put everything BEFORE prev HDS in KLST (max U-Durchm)
-                sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND (ID = {Id_HAB_KLST} OR ID_HAB_KLST = {Id_HAB_KLST} )  AND DM < " & CDec(ucnDm.Value)
+                sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND (ID = {Id_HAB_KLST} OR ID_HAB_KLST = {Id_HAB_KLST} )  AND DM < " & to_decimal(ucnDm.Value).ToString(System.Globalization.CultureInfo.InvariantCulture)
             Else
-                sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND (ID = {Id_HAB_KLST} OR (ID_HAB_KLST = {Id_HAB_KLST} AND ID < {Id_HDS}))  AND DM < " & CDec(ucnDm.Value)
+                sqlStr = $"SELECT ID FROM HAB WHERE ID_HAB_KOPF = {IdHabKopf} AND (ID = {Id_HAB_KLST} OR (ID_HAB_KLST = {Id_HAB_KLST} AND ID < {Id_HDS}))  AND DM < " & to_decimal(ucnDm.Value).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
         End If
 
-        If (PrevIsStacked And Not newitem) Or KlstIsStacked Then
+        If ((PrevIsStacked And Not newitem) Or KlstIsStacked) AndAlso ucnDm.Value <> "" Then
             If C_Data.Table(sqlStr).Rows.Count > 0 Then
                 If C_MssgBox.Meldung("SI-HE-07", ucMssgBoxTyp.YesNo) = vbNo Then
                     ucnDm.Focus()
