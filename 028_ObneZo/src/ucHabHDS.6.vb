@@ -178,7 +178,7 @@ Partial Public Class ucHabHDS
 
                     ' The count is dropped from the follow fields for EINZEL capture types.
                     If C_Data.Table("SELECT ID FROM T_ERFASSUNGSART WHERE TYP = 'EINZEL' AND ID = " & Me.uchErfassungsart.ValueID).Rows.Count = 1 Then
-                        strFolge_Felder = (";" & strFolge_Felder & ";").ToString().Replace(";ucnStk;", "")
+                        strFolge_Felder = (";" & strFolge_Felder & ";").ToString().Replace(";ucnStk;", ";").Trim(";"c)
                     End If
                 End If
             End If
