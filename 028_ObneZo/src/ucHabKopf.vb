@@ -593,6 +593,7 @@ Public Class ucHabKopf
 
     Public Sub EnableButtons(ByVal Value As Boolean) Implements IHabTabControls.EnableButtons
         Dim bolSetvar As Boolean = Value
+        bolEditMode = Not bolSetvar
         EnabledGroupBoxDX(Not bolSetvar, ucCtrlKopf1.gcForm)
         EnabledGroupBoxDX(Not bolSetvar, ucCtrlKopf2.gcForm)
         EnabledGroupBoxDX(Not bolSetvar, ucCtrlKopf3.gcForm)
@@ -823,13 +824,14 @@ Public Class ucHabKopf
         Dim Where As String = "VERTRAG_KOPF.DATUM_ABGESCHLOSSEN Is NULL And VERTRAG_KOPF.DATUM_FREIGABE Is Not NULL And T_KAT_ADRESS.TYP = 'WALDB'" _
                               & C_Selection.ACL("VERTRAG_KOPF", "0" & uchACL.ValueID) _
                               & IIf(uchWaldbesitzer.ValueID = "", "", " AND VERTRAG_KOPF.ID_ADR_KU = " & uchWaldbesitzer.ValueID)
-        Dim F As New F_Vertrag_Auswahl
+        Using F As New F_Vertrag_Auswahl
         If F.Run(ID_Svertrag, GetFrom("VERTRAG", 25, GetFrom("VERTRAG", 22, "")), Where, "'WALDB'") Then
             Dim dtVertrag As Data.DataTable = C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & ID_Svertrag)
             uchVertrag.ValueID = ID_Svertrag
             uchVertrag.Value = dtVertrag.Rows(0).Item("NUMMER")
             uchVertrag.ValuePressCtrlOK = "ID"
         End If
+        End Using
     End Sub
 
     Private Sub uchVertrag_ValueChanged() Handles uchVertrag.ValueChanged
