@@ -328,7 +328,10 @@ Partial Public Class ucHabTabKopfdaten
 
         ' The buttons are switched to edit state before the child enters edit mode.
         EnableButtons(False)
-        x.ActionEdit(isNew)
+        If Not x.ActionEdit(isNew) Then
+            EnableButtons(True)
+            Return False
+        End If
 
         Return True
     End Function
