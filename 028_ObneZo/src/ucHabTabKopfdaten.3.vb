@@ -23,7 +23,7 @@ Partial Public Class ucHabTabKopfdaten
     ''' means the custom procedure only runs once editing is allowed.
     ''' </summary>
     Private Sub bbiHabZertFill_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiHabZertFill.ItemClick
-        Dim intParam As Integer
+        Dim intParam As Integer = IdHabKopf
 
         If IdHabKopf = 0 Then
             Exit Sub
