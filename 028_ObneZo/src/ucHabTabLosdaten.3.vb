@@ -109,6 +109,7 @@ Partial Public Class ucHabTabLosdaten
         End If
         Exit Sub
 Err_:
+        clsError.ShowError()
     End Sub
 
     ' The ids the custom action gets (a method, not a lambda: Run's On Error forbids a lambda that reads Me).
