@@ -109,7 +109,7 @@ Partial Public Class ucHabTabPolter
         objControls.Init()
 
         Dim allowMap = (C_Optionen.GetText("MAP_ALLOW") = "1")
-        objControls.Visible = allowMap
+        objMap.Visible = allowMap
         AddHandler objGrid.OnCustomAction, Sub(pIdItem As Integer, pAction As String)
                                                Select Case pAction
                                                    Case "FOCUSED_ROW_CHANGED"
