@@ -245,11 +245,11 @@ Partial Public Class ucHolz_edit
     End Sub
 
     Private Sub bbiPreiseLoschen_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiPreiseLoschen.ItemClick
-        Dim LastRowHandle As Integer = gvMain.RowCount - 1
-        ' GetRowHandle maps visible positions to handles, so this covers the rows as currently
-        ' sorted and filtered.
+        Dim LastRowHandle As Integer = gvMain.DataRowCount - 1
+        ' Data row handles run from 0 to DataRowCount - 1, so this covers the filtered rows,
+        ' including those in collapsed groups.
         For i As Integer = 0 To LastRowHandle
-            Dim rHandle As Integer = gvMain.GetRowHandle(i)
+            Dim rHandle As Integer = i
             ' Surcharge lines keep their amounts; only ordinary lines are zeroed.
             If gvMain.GetRowCellValue(rHandle, "ID_RECH_HOLZ_ABSCHLAG").ToString = "" Then
                 gvMain.SetRowCellValue(rHandle, gvMain.Columns("PREIS_EINH"), 0)
