@@ -104,6 +104,7 @@ Partial Public Class ucHtmlPreview
             ' The trailing breaks are added only when at least one contact line exists. One line
             ' "Tel: 1" is joined into "Tel: 1<br><br><br><br>".
             If grValues.Count > 0 Then
+                grAddr = grAddr & "<br>"
                 grValues.Add("<br>")
                 grValues.Add("<br>")
             End If
@@ -497,6 +498,7 @@ Partial Public Class ucHtmlPreview
             doc.RtfText = value
         End If
         strHtmlText = doc.HtmlText
+        doc.Dispose()
 
         '*****************************************************
         If strHtmlText <> "" Then
