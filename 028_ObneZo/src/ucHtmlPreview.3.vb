@@ -170,7 +170,7 @@ Partial Public Class ucHtmlPreview
                              LEFT JOIN T_ZERT_ART ON T_ZERT_ART.ID = ADR_ZERT.ID_T_ZERT_ART
 						where VERTRAG_ZERT.ID_VERTRAG_KOPF =0{IdItem} "))
 
-		ds.Tables.Add(DorlaVex.C_Data.Table($"SELECT top 1  '{grTypTABLE}' [GROUP] , '{msgList("800").ToString.Replace("'", "''")}' [GROUP_CAPTION] , null [GROUP_VALUE]
+		ds.Tables.Add(DorlaVex.C_Data.Table($"SELECT  '{grTypTABLE}' [GROUP] , '{msgList("800").ToString.Replace("'", "''")}' [GROUP_CAPTION] , null [GROUP_VALUE]
 			           		            ,ISNULL(T_ABSCHLAG.LANG,T_ABSCHLAG.KURZ) [1263]
                                         ,TBL.LINE [1262]
 			                            ,TBL.BASISWERT_VON [Wert Von]
@@ -186,7 +186,8 @@ Partial Public Class ucHtmlPreview
 			                            from VERTRAG_ABSCHLAG TBL
 			                            LEFT JOIN T_ABSCHLAG ON T_ABSCHLAG.ID = TBL.ID_T_ABSCHLAG
 			                            LEFT JOIN T_MWST ON T_MWST.ID = TBL.ID_T_MWST
-						where TBL.ID_VERTRAG_KOPF =0{IdItem} "))
+						where TBL.ID_VERTRAG_KOPF =0{IdItem}
+                           ORDER BY TBL.LINE"))
 
 		ds.Tables.Add(DorlaVex.C_Data.Table($"SELECT '{grTypRTF}' [GROUP] ,'{msgList("1147").ToString.Replace("'", "''")}' [GROUP_CAPTION]
 			,ZUS_TEXT_RTF2 [GROUP_VALUE]
