@@ -51,7 +51,7 @@ Partial Public Class ucHtmlPreview
 			           , ISNULL(T_RECHNUNGSART.LANG , T_RECHNUNGSART.NUMMER) [700]
 		                ,RECH_KOPF.DATUM_RECH [698] 
 		                ,ISNULL(T_KAT_PREISE.LANG ,T_KAT_PREISE.KURZ ) [842] 
-		                ,ISNULL(T_LIEFERART.LANG,T_LIEFERART.KURZ)  [852]
+		                ,ISNULL(T_LIEFERART.LANG,T_LIEFERART.KURZ)  [1971]
 		                ,RECH_KOPF.DATUM_LIEFER [702], RECH_KOPF.DATUM_LEISTBRING [843]
 		                ,RECH_KOPF.NETTOPREIS [704]
 		                ,ISNULL( T_ZAHLART.KURZ,T_ZAHLART.LANG) [1472] 
@@ -130,8 +130,8 @@ Partial Public Class ucHtmlPreview
 	                       WHERE RECH_KOPF.ID ={2}
 	                       ORDER BY RECH_WAREN.ORDNUNG", grTypTABLE, Lang("839").ToString.Replace("'", "''"), IdItem)))
 
-        ' TOP 1 limits this table to at most one surcharge/deduction row.
-        lrDs.Tables.Add(DorlaVex.C_Data.Table(String.Format("SELECT top 1  '{0}' [GROUP] , '{1}' [GROUP_CAPTION] , null [GROUP_VALUE]
+        ' This table lists every surcharge/deduction row of the invoice.
+        lrDs.Tables.Add(DorlaVex.C_Data.Table(String.Format("SELECT '{0}' [GROUP] , '{1}' [GROUP_CAPTION] , null [GROUP_VALUE]
 			           		            ,ISNULL(T_ABSCHLAG.LANG,T_ABSCHLAG.KURZ) [1263]
                                         ,TBL.LINE [1262]
 			                            ,TBL.BASISWERT_VON [Wert Von]
