@@ -145,7 +145,7 @@ Partial Public Class ucHtmlPreview
 	                       ORDER BY ANGEBOT_WAREN.ORDNUNG"))
 
         'Abschlag
-        ds.Tables.Add(C_Data.Table($"SELECT top 1  '{grTypTABLE}' [GROUP] , '{locCaption("800").ToString().Replace("'", "''")}' [GROUP_CAPTION] , null [GROUP_VALUE]
+        ds.Tables.Add(C_Data.Table($"SELECT  '{grTypTABLE}' [GROUP] , '{locCaption("800").ToString().Replace("'", "''")}' [GROUP_CAPTION] , null [GROUP_VALUE]
 			           		            ,ISNULL(T_ABSCHLAG.LANG,T_ABSCHLAG.KURZ) [1263]
                                         ,TBL.LINE [1262]
 			                            ,TBL.BASISWERT_VON [Wert Von]
