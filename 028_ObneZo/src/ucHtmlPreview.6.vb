@@ -174,7 +174,7 @@ Partial Public Class ucHtmlPreview
         ' The heading is built from row 0 only: NAME and VORNAME, then NUMMER and KURZBEZEICHNUNG
         ' in brackets separated by " - ". DBNull values add empty text through ToString, so a
         ' record without a short name gives "(<NUMMER> - )".
-        content = MyTable.Rows(0)("NAME").ToString & MyTable.Rows(0)("VORNAME").ToString & " (" & MyTable.Rows(0)("NUMMER").ToString & " - " & MyTable.Rows(0)("KURZBEZEICHNUNG").ToString & ")"
+        content = MyTable.Rows(0)("NAME").ToString & " " & MyTable.Rows(0)("VORNAME").ToString & " (" & MyTable.Rows(0)("NUMMER").ToString & " - " & MyTable.Rows(0)("KURZBEZEICHNUNG").ToString & ")"
         ' Fields are sorted into four strings. TitleBEMERKUNG gets identity and postal data, rest
         ' gets phone, mail and every unlisted column, rest2 gets the lookup texts and free dates,
         ' and TitleFREITEXT gets free texts and free numbers. Within each string the order follows
