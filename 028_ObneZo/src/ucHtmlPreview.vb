@@ -117,6 +117,7 @@ Partial Public Class ucHtmlPreview
         bolCheck = True
 
         WaitCursor.Show(Me.ParentForm)
+        Try
 
         Dim isCustom As Boolean = False
         Dim sourceHTML As String = ""
@@ -135,8 +136,10 @@ Partial Public Class ucHtmlPreview
             C_MssgBox.ucMssgBox($"Fehler in HTML data Preview Mode: {If(isCustom, " [Custom] ", "[Code]")}{vbNewLine}" & ex.Message, ucMssgBoxTyp.Kritisch, "", "")
         End Try
 
-        WaitCursor.Close()
-        conParent?.Focus()
+        Finally
+            WaitCursor.Close()
+            conParent?.Focus()
+        End Try
         Return bolCheck
     End Function
 
@@ -198,7 +201,7 @@ Partial Public Class ucHtmlPreview
             Dim colorValue As Color = userSkin.Colors.GetColor(colorName)
             If colorValue.IsEmpty Then colorValue = Color.FromName(colorName)
             Dim colorHex As String = ColorTranslator.ToHtml(colorValue)
-            styleContent = styleContent.Replace(colorMatch.Value, colorHex)
+            styleContent = Regex.Replace(styleContent, Regex.Escape(colorMatch.Value) & "(?!\w)", colorHex)
         Next colorMatch
 
 
@@ -454,7 +457,7 @@ Partial Public Class ucHtmlPreview
             dtRow("GROUP_CAPTION") = section.Title
 
             ' Bei List/Text-Sektionen: erste Nicht-Ignore-Spalte als Wert verwenden
-            If sectionTag = grTypLIST OrElse sectionTag = grTypTEXT Then
+            If sectionTag = grTypLIST OrElse sectionTag = grTypTEXT OrElse sectionTag = grTypHTML OrElse sectionTag = grTypRTF Then
                 For Each col As DataColumn In dtSection.Columns
                     ' SECTION_TYPE is skipped explicitly so that it is never taken as the value
                     ' column.
