@@ -113,7 +113,7 @@ Partial Public Class ucKopf_edit
                 ' and text literals have their single quotes doubled.
                 _UpdStornoRECH_KOPF =
                 ",DATUM_RECH = " & C_Format.TransDate_toSQL(ucdDatumRech.Value) &
-                ",NETTOTAGE = " & SqlNumber(ucnNettoTage.Value) &
+                ",NETTOTAGE = " & IIf(ucnNettoTage.Value = "", "NULL", SqlNumber(ucnNettoTage.Value)) &
                 ",ID_T_NETTOTAGE = " & IIf(intNtg = 0, "NULL", intNtg) &
                 ",SKONTOTAGE1 = " & IIf(ucnSkontoTage1.Value = "", "NULL", SqlNumber(ucnSkontoTage1.Value)) &
                 ",SKONTOTAGE2 = " & IIf(ucnSkontoTage2.Value = "", "NULL", SqlNumber(ucnSkontoTage2.Value)) &
