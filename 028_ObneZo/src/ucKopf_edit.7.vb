@@ -73,9 +73,9 @@ Partial Public Class ucKopf_edit
                 ' The file is written to the temp folder under its stored name, and any older file
                 ' of that name is replaced.
                 If IO.File.Exists(strFilePath) Then IO.File.Delete(strFilePath)
-                Dim fsNewFile As New System.IO.FileStream(strFilePath, IO.FileMode.Create, IO.FileAccess.Write)
-                fsNewFile.Write(bDoc, 0, bDoc.Length)
-                fsNewFile.Close()
+                Using fsNewFile As New System.IO.FileStream(strFilePath, IO.FileMode.Create, IO.FileAccess.Write)
+                    fsNewFile.Write(bDoc, 0, bDoc.Length)
+                End Using
                 C_PrintXtra.OpenFile(strFilePath)
             Catch ex As Exception
                 C_MssgBox.Meldung("FE-GL-66{" & strFilePath & "}{" & vbCrLf & ex.ToString & "}", ucMssgBoxTyp.Critical)
