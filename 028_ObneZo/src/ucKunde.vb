@@ -44,8 +44,8 @@ Public Class ucKunde
                     Dim nCol As Integer
                     ' Scanning from the last column back makes ACL0 win over ACL1 through ACL4;
                     ' the first non-empty ID_ADR becomes the company address. If all of them are
-                    ' empty, the scan reaches the document's own ID columns.
-                    For nCol = dtIdAdr.Columns.Count - 1 To 0 Step -1
+                    ' empty, IdAdrMandant keeps its current value.
+                    For nCol = dtIdAdr.Columns.Count - 1 To 2 Step -1
                         If dtIdAdr.Rows(0).Item(nCol).ToString() <> "" Then
                             IdAdrMandant = CInt(dtIdAdr.Rows(0).Item(nCol).ToString())
                             Exit For
@@ -67,7 +67,7 @@ Public Class ucKunde
                 If dtIdAdr.Rows.Count > 0 Then
                     IdAdr = CInt("0" & dtIdAdr.Rows(0).Item("ID_ADR_KU").ToString())
                     Dim nCol As Integer
-                    For nCol = dtIdAdr.Columns.Count - 1 To 0 Step -1
+                    For nCol = dtIdAdr.Columns.Count - 1 To 1 Step -1
                         If dtIdAdr.Rows(0).Item(nCol).ToString() <> "" Then
                             IdAdrMandant = CInt(dtIdAdr.Rows(0).Item(nCol).ToString())
                             Exit For
@@ -88,7 +88,7 @@ Public Class ucKunde
                 If dtIdAdr.Rows.Count > 0 Then
                     IdAdr = CInt("0" & dtIdAdr.Rows(0).Item("ID_ADR_KU").ToString())
                     Dim nCol As Integer
-                    For nCol = dtIdAdr.Columns.Count - 1 To 0 Step -1
+                    For nCol = dtIdAdr.Columns.Count - 1 To 1 Step -1
                         If dtIdAdr.Rows(0).Item(nCol).ToString() <> "" Then
                             IdAdrMandant = CInt(dtIdAdr.Rows(0).Item(nCol).ToString())
                             Exit For
