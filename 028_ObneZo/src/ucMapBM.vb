@@ -84,7 +84,7 @@ Public Class ucMapBM
         bsiAccessMode.Visibility = BarItemVisibility.Never
         bbiImageMapPolter.Enabled = Id_Polter <> 0
         bbiImageMapBM.Enabled = Not bolReadOnly
-        bbiImageMapPolter.Enabled = Not bolReadOnly
+        bbiImageMapPolter.Enabled = Id_Polter <> 0 AndAlso Not bolReadOnly
     End Sub
 
 
@@ -218,6 +218,8 @@ Public Class ucMapBM
         Dim ms As New IO.MemoryStream
         MapImage.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         Dim BlobData As Byte() = ms.ToArray()
+        ms.Dispose()
+        MapImage.Dispose()
         Dim params() As Microsoft.Data.SqlClient.SqlParameter = {C_Data.ParBindVarBinary("@DOKUMENT_FILE", BlobData)}
         ' The id is appended after a literal 0. For Id_Polter = 123 the filter becomes "ID =0123",
         ' which SQL Server reads as 123.
@@ -246,6 +248,8 @@ Public Class ucMapBM
         Dim ms As New IO.MemoryStream
         MapImage.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         Dim BlobData As Byte() = ms.ToArray()
+        ms.Dispose()
+        MapImage.Dispose()
         Dim params() As Microsoft.Data.SqlClient.SqlParameter = {C_Data.ParBindVarBinary("@DOKUMENT_FILE", BlobData)}
         C_Data.ExecuteSQL("UPDATE BM_KOPF SET " &
                           " DATUM_ANDERUNG = GETDATE() , ID_USERS_ANDERUNG =" & C_SharedData.ID_User &
