@@ -162,20 +162,22 @@ Public Class ucMapPolter
 
             Case "bbiExportMap"
                 Try
-                    Dim sfd As SaveFileDialog = New SaveFileDialog()
+                    Using sfd As SaveFileDialog = New SaveFileDialog()
                     sfd.Filter = "PNG (*.png)|*.png"
                     sfd.FileName = "Polter Karte "
                     With sfd
                         ' The image is taken before the dialog opens, so the saved PNG shows the
                         ' map as it was when the action started.
-                        Dim img As Image = MapControl.ToImage()
+                        Using img As Image = MapControl.ToImage()
                         If img IsNot Nothing Then
                             If .ShowDialog() = DialogResult.OK Then
                                 img.Save(.FileName)
                                 C_MssgBox.Meldung("IN-GM-04{" & .FileName & "}", ucMssgBoxTyp.Information)
                             End If
                         End If
+                        End Using
                     End With
+                    End Using
                 Catch ex As Exception
                     C_MssgBox.Meldung("FE-GM-01{" & vbCrLf & ex.Message & "}", ucMssgBoxTyp.Critical)
                 End Try
@@ -324,14 +326,16 @@ Public Class ucMapPolter
 
     Public Function AddPointToPosition(pID As Integer, pLatitude As Decimal, pLongitude As Decimal, pSRID As Integer) As Boolean
         ' Only the last marker with this ID is replaced. The new marker gets an empty tooltip.
+        ' A new pile (ID 0) has the empty Tag of an unsaved marker.
+        Dim strID As String = If(pID = 0, "", pID.ToString)
         For i As Integer = MyOverlay.Markers.Count - 1 To 0 Step -1
             Dim item = MyOverlay.Markers(i)
-            If item.Tag = pID Then
+            If CStr(item.Tag) = strID Then
                 MyOverlay.Markers.Remove(item)
                 Exit For
             End If
         Next
-        AddPolterMarker(New PointLatLng(pLatitude, pLongitude), "", pID, True)
+        AddPolterMarker(New PointLatLng(pLatitude, pLongitude), "", strID, True)
         MapControl.Position = New PointLatLng(pLatitude, pLongitude)
 
         Return True
@@ -469,8 +473,8 @@ Public Class ucMapPolter
     End Sub
 
     Private Sub GMapControl1_OnMarkerEnter(ByVal item As GMap.NET.WindowsForms.GMapMarker) Handles ucMap.Map_OnMarkerEnter
-        If bbiBearbeitenEnabled() = False AndAlso IdItem <> 0 Then
-            If IdItem = item.Tag Then
+        If IsReadOnly = False AndAlso bbiBearbeitenEnabled() = False AndAlso IdItem <> 0 Then
+            If CStr(item.Tag) = IdItem.ToString Then
                 CurrentMarker = item
             End If
         End If
