@@ -61,7 +61,7 @@ Public Class ucMessageNGAclTree
         Dim hitInfo As TreeListHitInfo = tlAcl.CalcHitInfo(e.Location)
 
         ' Nur reagieren, wenn in die Zeile geklickt wurde
-        If hitInfo.HitInfoType = HitInfoType.Row Then
+        If hitInfo.HitInfoType = HitInfoType.Row OrElse hitInfo.HitInfoType = HitInfoType.Cell Then
 
             ' Node umgekehrt (De-)aktivieren
             e.Node.Checked = Not e.Node.Checked
