@@ -401,7 +401,7 @@ Public Class ucMessageNGChat
 
         ' Copy message
         Dim m As New DXMenuItem("Text kopieren$", Sub()
-                                                      Clipboard.SetText(pMessage.Text)
+                                                      If Not String.IsNullOrEmpty(pMessage.Text) Then Clipboard.SetText(pMessage.Text)
                                                   End Sub)
         m.ImageOptions().SvgImage = C_ResIconsSVG.GetImageByName("copy")
         menu.Items.Add(m)
