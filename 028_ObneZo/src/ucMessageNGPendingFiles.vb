@@ -85,7 +85,7 @@ Public Class ucMessageNGPendingFiles
                     If lImage Is Nothing Then Return False
                     Dim lDir As String = IO.Path.Combine(WindowsTempPath, "MessageNG_Paste")
                     IO.Directory.CreateDirectory(lDir)
-                    Dim lFile As String = IO.Path.Combine(lDir, "Bild_" & Now.ToString("yyyyMMdd_HHmmss") & ".png")
+                    Dim lFile As String = IO.Path.Combine(lDir, "Bild_" & Now.ToString("yyyyMMdd_HHmmss_fff") & "_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".png")
                     lImage.Save(lFile, Imaging.ImageFormat.Png)
                     AddFiles({lFile})
                 End Using
