@@ -273,9 +273,9 @@ Public Class ucOBRINO_AppConfig
             ' With no ticked group that has fields, all field rows of this measure are removed.
             C_Data.ExecuteSQL("DELETE FROM OBRINO_APP_KONFIG_MASSNAHME_FIELDS WHERE ID_OBRINO_APP_KONFIG_MASSNAHME=0" & ItemId)
         Else
-            ' Each SELECT carries a {0} placeholder for ID_KOPF, and String.Format fills it with
-            ' ItemId across the whole UNION ALL.
-            Dim stm As String = String.Format(String.Join(" UNION ALL ", lstSql.ToList()), ItemId)
+            ' Each SELECT already carries ItemId as ID_KOPF, so the parts are only joined with
+            ' UNION ALL.
+            Dim stm As String = String.Join(" UNION ALL ", lstSql.ToList())
             ' The CTE narrows the MERGE target to this measure's rows. This way WHEN NOT MATCHED
             ' BY Source deletes only fields of this measure that were not sent, and rows of other
             ' measures are left alone.
@@ -283,7 +283,7 @@ Public Class ucOBRINO_AppConfig
                 "SELECT " &
                 " ID, " &
                 " ID_OBRINO_APP_KONFIG_MASSNAHME , ID_T_OBRINO_FELDER , ROWNUMBER_DETAIL,ROWNUMBER_OVERVIEW , " &
-                "  BEZEICHNUNG, READONLY, MANDATORY, USER_EDIT,DEFAULT_VALUE,  " &
+                "  BEZEICHNUNG, READONLY, MANDATORY, USER_EDIT, IST_FILTER,DEFAULT_VALUE,  " &
                 " SQL " &
                 "     FROM OBRINO_APP_KONFIG_MASSNAHME_FIELDS WHERE " &
                 " ID_OBRINO_APP_KONFIG_MASSNAHME=0" & ItemId & " ) " &
@@ -294,7 +294,7 @@ Public Class ucOBRINO_AppConfig
                 " ROWNUMBER_DETAIL, ROWNUMBER_OVERVIEW, " &
                 "  BEZEICHNUNG, READONLY, " &
                 " MANDATORY, " &
-                " USER_EDIT, DEFAULT_VALUE, " &
+                " USER_EDIT, IST_FILTER, DEFAULT_VALUE, " &
                 "  SQL " &
                 " ) " &
                 " VALUES " &
@@ -302,11 +302,11 @@ Public Class ucOBRINO_AppConfig
                 " ROWNUMBER_DETAIL, ROWNUMBER_OVERVIEW, " &
                 "   BEZEICHNUNG, READONLY, " &
                 "  MANDATORY, " &
-                " USER_EDIT, DEFAULT_VALUE, " &
+                " USER_EDIT, IST_FILTER, DEFAULT_VALUE, " &
                 "   SQL ) " &
                 " WHEN MATCHED " &
                 " THEN " &
-                " UPDATE SET  target.ROWNUMBER_DETAIL = Source.ROWNUMBER_DETAIL , target.ROWNUMBER_OVERVIEW = Source.ROWNUMBER_OVERVIEW , target.BEZEICHNUNG = Source.BEZEICHNUNG , target.READONLY = Source.READONLY , target.MANDATORY = Source.MANDATORY , target.USER_EDIT = Source.USER_EDIT , target.DEFAULT_VALUE = Source.DEFAULT_VALUE , target.SQL = Source.SQL " &
+                " UPDATE SET  target.ROWNUMBER_DETAIL = Source.ROWNUMBER_DETAIL , target.ROWNUMBER_OVERVIEW = Source.ROWNUMBER_OVERVIEW , target.BEZEICHNUNG = Source.BEZEICHNUNG , target.READONLY = Source.READONLY , target.MANDATORY = Source.MANDATORY , target.USER_EDIT = Source.USER_EDIT , target.IST_FILTER = Source.IST_FILTER , target.DEFAULT_VALUE = Source.DEFAULT_VALUE , target.SQL = Source.SQL " &
                 " WHEN NOT MATCHED BY Source " &
                 " THEN " &
                 "  DELETE; ")
@@ -340,8 +340,8 @@ Public Class ucOBRINO_AppConfig
                 For Each cNode As TreeListNode In node.Nodes
                     Dim isDetail As Boolean = CBool(cNode.GetValue(colDetail))
                     Dim isOverview As Boolean = CBool(cNode.GetValue(colOverview))
-                    ' For field 12 the row begins "SELECT 012 ID,{0} ID_KOPF,".
-                    lstSql.Add($"SELECT 0{cNode.GetValue(colID).ToString()} ID,{{0}} ID_KOPF," &
+                    ' For field 12 and ItemId 5 the row begins "SELECT 012 ID,5 ID_KOPF,".
+                    lstSql.Add($"SELECT 0{cNode.GetValue(colID).ToString()} ID,{ItemId} ID_KOPF," &
                                 $"{cNode.GetValue(colBEZEICHNUNG).ToString.ToSQL()} BEZEICHNUNG," &
                                 $"{CBool(cNode.GetValue(colREADONLY)).ToSQL()} READONLY," &
                                 $"{CBool(cNode.GetValue(colMANDATORY)).ToSQL()} MANDATORY," &
