@@ -319,7 +319,7 @@ Public Class ucOBRINO_Arbeitsauftrag
             Me.RefreshData(0)
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -551,13 +551,14 @@ Public Class ucOBRINO_Arbeitsauftrag
     End Sub
 
     ''' <summary>
-    ''' A negative handle means no row is focused. The header and execution editors are cleared, and
+    ''' A negative handle means no row is focused. The header, free-field and execution editors are cleared, and
     ''' ID_Item is set to 0 for the sub-grids below.
     ''' </summary>
     Private Sub gvAuftrag_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvAuftrag.FocusedRowChanged
         Dim auftrag As DataRow = gvAuftrag.GetDataRow(gvAuftrag.FocusedRowHandle)
         If gvAuftrag.FocusedRowHandle < 0 Then
             Call JalviVia.C_Layout.ClearGroupBoxControlsValue(Me.gcControlsKopf)
+            Call JalviVia.C_Layout.ClearGroupBoxControlsValue(Me.gcControlsKopfFrei)
             Call JalviVia.C_Layout.ClearGroupBoxControlsValue(Me.gcControlsUmsetzung)
             ID_Item = 0
         Else
