@@ -331,7 +331,7 @@ Public Class ucOBRINO_Auftrag
                                 "RECH_SEND_ANSPP", "BESCHREIBUNG", "DATUM_ABSCHLIESEN", "INTERTN_NOTIZ",
                                 "DATUM_1_BEARBEITUNG", "DATUM_1_KONTAKT", "DATUM_1_BESICHTIGUNG", "AUFTRAGSORT",
                                 "MASCHINENBUCHNUMMER", "MASCHINENBUCHNAME", "LATITUDE", "LONGITUDE",
-                                "T_NA_KURZ", "T_KALAMITAET_KURZ", "WO_KURZ", "GEM_KURZ",
+                                "T_NA_KURZ", "T_KALAMITAET_KURZ", "WO_KURZ", "GEMARKUNG_KURZ",
                                 "T_AUFTRAG_PRIORITAT_NUMMER", "T_AUFTRAG_STATUS_NUMMER",
                                 "T_AUFTRAGSARTKURZ", "ERLEDIGUNG_PROZENT"
                                 .Columns(ind).Caption = GetCaptionByName(.Columns(ind).FieldName)
@@ -431,7 +431,7 @@ Public Class ucOBRINO_Auftrag
                 Return colString("949")
             Case "WO_KURZ"
                 Return colString("950")
-            Case "GEM_KURZ"
+            Case "GEMARKUNG_KURZ"
                 Return colString("328")
             Case "T_AUFTRAG_PRIORITAT_NUMMER"
                 Return colString("2280")
