@@ -42,10 +42,14 @@ Public Class ucOBRINO_Dokumente
                 ' A VB array bound is the upper index, so the buffer is one byte longer than the
                 ' file. DocOpen writes UBound bytes, which drops that byte again. Change both
                 ' together.
-                Dim tabBuffer(CInt(s.Length)) As Byte
-                ' Files of 2 GB or more make CInt throw.
-                s.ReadExactly(tabBuffer, 0, CInt(s.Length))
-                s.Close()
+                Dim tabBuffer() As Byte
+                Try
+                    ' Files of 2 GB or more make CInt throw.
+                    ReDim tabBuffer(CInt(s.Length))
+                    s.ReadExactly(tabBuffer, 0, CInt(s.Length))
+                Finally
+                    s.Close()
+                End Try
                 Dim strTable As String
                 Dim strField1 As String = "ID_OBRINO_KOPF"
 
