@@ -96,6 +96,7 @@ Public Class ucOBRINO_Flache
     Dim goOBRINO As GMapOverlay
     Dim goWO As GMapOverlay
     Dim goGEM As GMapOverlay
+    Dim bolMapHandlers As Boolean
 
 #End Region
 #Region "ColString"
@@ -574,7 +575,7 @@ Public Class ucOBRINO_Flache
         Dim LstID_GemarkungOK As New List(Of Integer)
         Dim LstID_QuasatorOK As New List(Of Integer)
         ' Counts the distinct SRIDs among the candidate site geometries. The direct server-side
-        ' intersection below runs only if sites, districts and this head's areas each have at most
+        ' intersection below runs only if sites, districts and this head's areas together have at most
         ' one SRID. SQL Server geometry methods return NULL when operands have different SRIDs, so
         ' mixed data goes through the conversion branch further down.
         Dim bolSREID_4326 As Boolean = C_Data.Table("SELECT count(DISTINCT( GEO_POSITION.GEO.STSrid)  ) CNT " & strsqlWO).Rows(0)("CNT") <= 1
@@ -584,10 +585,12 @@ Public Class ucOBRINO_Flache
         End If
 
         If bolSREID_4326 Then
-            strReturn = "Select count(DISTINCT( GEO_POSITION.GEO.STSrid)  ) CNT " &
+            strReturn = "Select count(DISTINCT( S.SRID)  ) CNT FROM (SELECT GEO_POSITION.GEO.STSrid SRID " &
           " FROM GEO_POSITION " &
           " INNER JOIN " & tblFlach & " FL On FL.ID_GEO_POSITION = GEO_POSITION.ID " &
-          " WHERE FL." & strField_FK & " =0" & Id_Kopf
+          " WHERE FL." & strField_FK & " =0" & Id_Kopf &
+          " UNION SELECT GEO_POSITION.GEO.STSrid " & strsqlWO &
+          " UNION SELECT GEO_POSITION.GEO.STSrid " & strsqlGemar & ") S"
 
             bolSREID_4326 = C_Data.Table(strReturn).Rows(0)("CNT") <= 1
         End If
@@ -692,6 +695,7 @@ Public Class ucOBRINO_Flache
 
 
             WaitFormDialog.ShowForm(MyBase.ParentForm, colString("311"), "Dateninitialisierung...")
+            Try
 
             ' Each MyList pairs a geometry expression (Name) with the site or district ID. Name is
             ' spliced into INSERT statements, so it must be valid SQL geometry text.
@@ -803,6 +807,13 @@ Public Class ucOBRINO_Flache
             C_Data.ExecuteSQL("DROP TABLE #tmp_GEO")
             C_Data.ExecuteSQL("DROP TABLE #tmp_OBRINO")
             WaitFormDialog.CloseForm()
+            Catch
+                WaitFormDialog.CloseForm()
+                Throw
+            Finally
+                C_Data.ExecuteSQL("IF OBJECT_ID('tempdb..#tmp_GEO') IS NOT NULL DROP TABLE #tmp_GEO")
+                C_Data.ExecuteSQL("IF OBJECT_ID('tempdb..#tmp_OBRINO') IS NOT NULL DROP TABLE #tmp_OBRINO")
+            End Try
 
         End If
 
@@ -1187,6 +1198,8 @@ Public Class ucOBRINO_Flache
             Case Else
                 C_Data.ExecuteSQL($"INSERT INTO OBRINO_KOPF_KARTE (ID_OBRINO_KOPF,ID_USERS,KARTE,NAME) VALUES ({Id_Kopf},{C_SharedData.ID_User},@KARTE,'{"Karte_" & Now.ToString("yyyyMMdd_HHmmss")}')", C_Data.ParBindVarBinary("KARTE", _stream.ToArray))
         End Select
+        _stream.Dispose()
+        _image.Dispose()
         Dim Args = New DevExpress.XtraEditors.XtraMessageBoxArgs(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, DevExpress.Utils.DefaultBoolean.Default, Nothing)
         With Args
             ' The confirmation closes itself after 1500 ms.
@@ -1548,8 +1561,11 @@ Public Class ucOBRINO_Flache
         MapControl.CanDragMap = True
         ucMap.IsTooltipVisible = C_Map.GetTooltipVisibility
 
-        AddHandler ucMap.Map_TooltipVisibilityChanged, Sub() C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
-        AddHandler ucMap.Map_ProviderChanged, AddressOf C_Map.SetUserMapProvider
+        If Not bolMapHandlers Then
+            AddHandler ucMap.Map_TooltipVisibilityChanged, Sub() C_Map.SetTooltipVisibility(ucMap.IsTooltipVisible)
+            AddHandler ucMap.Map_ProviderChanged, AddressOf C_Map.SetUserMapProvider
+            bolMapHandlers = True
+        End If
 
     End Sub
 
