@@ -118,7 +118,7 @@ Public Class ucOBRINO_GridSortiment
                 Dim Menge As Object = gvSortiment.GetRowCellValue(e.RowHandle, "MENGE")
                 Dim Erlos As Object = gvSortiment.GetRowCellValue(e.RowHandle, "ERLOS")
 
-                If Menge IsNot Nothing AndAlso Erlos IsNot Nothing Then
+                If Menge IsNot Nothing AndAlso Erlos IsNot Nothing AndAlso Not IsDBNull(Menge) AndAlso Not IsDBNull(Erlos) Then
                     gvSortiment.SetRowCellValue(e.RowHandle, "GESAMTERLOS", c_format.to_decimal(Menge.ToString) * c_format.to_decimal(Erlos.ToString))
                 Else
                     gvSortiment.SetRowCellValue(e.RowHandle, "GESAMTERLOS", DBNull.Value)
@@ -411,15 +411,18 @@ Public Class ucOBRINO_GridSortiment
 
         ' With no data rows the UNION ALL source would be empty text, so this plan's rows are
         ' deleted directly instead of through MERGE.
+        Dim bFilterAktiv As Boolean = gvSortiment.ActiveFilterEnabled
+        gvSortiment.ActiveFilterEnabled = False
         If gvSortiment.DataRowCount = 0 Then
+            gvSortiment.ActiveFilterEnabled = bFilterAktiv
             C_Data.Table("DELETE FROM OBRINO_PLAN_SORTIMENT WHERE ID_OBRINO_KOPF = " & Id_Kopf)
         Else
 
             'String bauen
             Dim sbGridViewParameter As List(Of String) = New List(Of String)
 
-            For n As Integer = 0 To gvSortiment.RowCount - 1
-                Dim rowIndex As Integer = gvSortiment.GetRowHandle(n)
+            For n As Integer = 0 To gvSortiment.DataRowCount - 1
+                Dim rowIndex As Integer = n
 
                 If gvSortiment.GetDataRow(rowIndex) IsNot Nothing Then
 
@@ -448,6 +451,7 @@ Public Class ucOBRINO_GridSortiment
                                     $"{C_SharedData.ID_User} ID_USERS, {C_SharedData.ID_User} ID_USERS_ANDERUNG, {"GETDATE()"} DATUM, {"GETDATE()"} DATUM_ANDERUNG   ")
                 End If
             Next
+            gvSortiment.ActiveFilterEnabled = bFilterAktiv
 
             If sbGridViewParameter.Count > 0 Then
 
@@ -484,6 +488,7 @@ Public Class ucOBRINO_GridSortiment
                     Dim sCmdKaufDetailParam As String = LanviVo.C_Optionen.GetText("SQLspOBRINO_PlanSortimentUpd")
                     If sCmdKaufDetailParam = "" Then sCmdKaufDetailParam = "midetor_OBRINO_PLAN_SORTIMENT_BEZEICHNUNG_UPD"
                     For i As Integer = 0 To tblZuweisungKauf.Rows.Count - 1
+                        If IsDBNull(tblZuweisungKauf.Rows(i).Item("ID")) Then Continue For
                         Dim sCmd As String = sCmdKaufDetailParam
                         Call DorlaVex.C_Data.Table(sCmd,
                                                      {C_Data.ParBindInt32("pID_OBRINO_PLAN_SORTIMENT", tblZuweisungKauf.Rows(i).Item("ID").ToString)})

@@ -394,6 +394,8 @@ namespace DevExpress.XtraGrid.Views.Base
             get { return string.Join(" And ", Columns.Where(c => c.FilterInfo.FilterString != "").Select(c => c.FilterInfo.FilterString)); }
             set { if (string.IsNullOrEmpty(value)) ActiveFilterCriteria = null; else ActiveFilterCriteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(value); }
         }
+        /// <summary>Whether the column filters apply; the stand-in only keeps the value.</summary>
+        public bool ActiveFilterEnabled { get; set; } = true;
         public void ClearColumnsFilter() { BeginUpdate(); foreach (var c in Columns) c.FilterInfo = ColumnFilterInfo.Empty; EndUpdate(); }
         DevExpress.Data.Filtering.CriteriaOperator viewCriteria;
         /// <summary>The filter as a criteria: one set here, else the column filters; null clears the filter.</summary>
