@@ -59,15 +59,15 @@ Public Class ucOBRINO_Vollzug
             Id_MassnahmeTyp = "0" & dt.Rows(0)("ID_T_OBRINO_MASSNAHMEN").ToString
             ' The first true flag picks the plan view, in this order: harvesting, tending,
             ' planting, beetle control, other.
-            If CBool(dt.Rows(0)("IST_HOLZEINSCHLAG")) Then
+            If FlagSet(dt.Rows(0)("IST_HOLZEINSCHLAG")) Then
                 ucPlan = New ucOBRINO_PlanHE
-            ElseIf CBool(dt.Rows(0)("IST_PFLEGE")) Then
+            ElseIf FlagSet(dt.Rows(0)("IST_PFLEGE")) Then
                 ucPlan = New ucOBRINO_PlanPflege
-            ElseIf CBool(dt.Rows(0)("IST_PFLANZUNG")) Then
+            ElseIf FlagSet(dt.Rows(0)("IST_PFLANZUNG")) Then
                 ucPlan = New ucOBRINO_PlanPfanzung
-            ElseIf CBool(dt.Rows(0)("IST_KAEFER")) Then
+            ElseIf FlagSet(dt.Rows(0)("IST_KAEFER")) Then
                 ucPlan = New ucOBRINO_PlanKafer
-            ElseIf CBool(dt.Rows(0)("IST_SONSTIGES")) Then
+            ElseIf FlagSet(dt.Rows(0)("IST_SONSTIGES")) Then
                 ucPlan = New ucOBRINO_PlanSonstige
             End If
         End If
@@ -79,12 +79,14 @@ Public Class ucOBRINO_Vollzug
         ' /////////////////////////////////////////
 
         ' SEGMENT_ID >> PlanUserControl
-        ucPlan.strTyp = "VV"
-        ucPlan.Id_Kopf = Id_Kopf
-        ucPlan.Id_AclOrg = Id_AclOrg
-        xtpPlan.Controls.Add(ucPlan)
-        ucPlan.Dock = System.Windows.Forms.DockStyle.Fill
-        ucPlan.Run()
+        If ucPlan IsNot Nothing Then
+            ucPlan.strTyp = "VV"
+            ucPlan.Id_Kopf = Id_Kopf
+            ucPlan.Id_AclOrg = Id_AclOrg
+            xtpPlan.Controls.Add(ucPlan)
+            ucPlan.Dock = System.Windows.Forms.DockStyle.Fill
+            ucPlan.Run()
+        End If
         ' SEGMENT_ID >> PlanUserControlEnd
 
         ' SEGMENT_ID >> DokumentenUserControl
@@ -104,8 +106,12 @@ Public Class ucOBRINO_Vollzug
     Public Sub Close()
         ' This uses the same grid list as LoadUctDX in Run, so the saved and loaded layouts match.
         C_Position.SaveUctDX(Me, New DevExpress.XtraGrid.GridControl() {ucFlache.gcQuasator, ucFlache.gcGemarkung, ucFlache.gcFlache, ucDokumente.gcDoc})
-        ucPlan.Close()
+        If ucPlan IsNot Nothing Then ucPlan.Close()
     End Sub
+
+    Private Function FlagSet(ByVal pValue As Object) As Boolean
+        Return Not IsDBNull(pValue) AndAlso CBool(pValue)
+    End Function
 
     ''' <summary>
     ''' Passing False disables every tab except the selected one, so the user stays on that tab
