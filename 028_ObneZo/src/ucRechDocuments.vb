@@ -7,8 +7,8 @@ Imports WfpLocCore
 Public Class ucRechDocuments
 
     ''' <summary>
-    ''' Only the Load handler reads this, so it renames the Storno tab only when LoadDocuments runs
-    ''' before the control's first Load.
+    ''' LoadDocuments applies this to the Storno tab, and the Load handler applies it again after
+    ''' loading the form strings.
     ''' </summary>
     Dim TextDocStorno As String
 
@@ -143,6 +143,9 @@ Public Class ucRechDocuments
         ' Document laden (falls vorhanden und sichtbar)
         xtpDocument.PageVisible = LoadDocument1(Id_Kopf_Storno)
 
+        ' set Tab Page DocStorno (nur bei vorhandene Storno sichtbar)
+        If (Me.TextDocStorno <> "") Then Me.xtpDocStorno.Text = Me.TextDocStorno
+
     End Sub
 
 
@@ -267,6 +270,10 @@ Public Class ucRechDocuments
             Me.ucDocRechnung.pvPdf.Refresh()
             Me.xtcPdfDocuments.EndUpdate()
 
+        Else
+            ' Without a document the viewer is emptied, so no earlier invoice stays on show.
+            Me.ucDocRechnung.pvPdf.CloseDocument()
+            Me.ucDocRechnung.docName = ""
         End If
 
         Return rc
@@ -298,6 +305,9 @@ Public Class ucRechDocuments
 
             If bolChangePage Then Me.xtcPdfDocuments.SelectedTabPage = Me.xtpDocLieferschein
 
+        Else
+            Me.ucDocLieferschein.pvPdf.CloseDocument()
+            Me.ucDocLieferschein.docName = ""
         End If
 
         Return rc
