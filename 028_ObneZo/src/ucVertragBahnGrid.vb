@@ -224,8 +224,9 @@ Public Class ucVertragBahnGrid
         strIds = ""
 
         ' Current IDs go to the search form, each prefixed "0", e.g. 12 and 7 give "012,07".
-        For i = 0 To gvBahn.DataRowCount - 1
-            strIds &= If(strIds = "", "", ",") & "0" & gvBahn.GetDataRow(i)("ID").ToString
+        Dim dtCurrent As DataTable = CType(gcBahn.DataSource, DataTable)
+        For i = 0 To dtCurrent.Rows.Count - 1
+            strIds &= If(strIds = "", "", ",") & "0" & dtCurrent.Rows(i)("ID").ToString
         Next
 
         frmSearch = New F_GridHelp(True)
@@ -251,9 +252,10 @@ Public Class ucVertragBahnGrid
         strIds = ""
 
         ' Collects the rows to keep; selected rows are left out.
-        For i = 0 To gvBahn.DataRowCount - 1
-            If Not gvBahn.IsRowSelected(i) Then
-                strIds &= If(strIds = "", "", ",") & "0" & gvBahn.GetDataRow(i)("ID").ToString
+        Dim dtCurrent As DataTable = CType(gcBahn.DataSource, DataTable)
+        For i = 0 To dtCurrent.Rows.Count - 1
+            If Not gvBahn.IsRowSelected(gvBahn.GetRowHandle(i)) Then
+                strIds &= If(strIds = "", "", ",") & "0" & dtCurrent.Rows(i)("ID").ToString
             End If
         Next
 
