@@ -155,7 +155,7 @@ Partial Public Class ucVertragKopf_edit
                 "FROM ADR " &
                 "LEFT JOIN T_KAT_ADRESS ON T_KAT_ADRESS.TYP='" & Replace(TypKatAdr, "'", "''") & "' " &
                 "LEFT JOIN T_LIEFERART ON T_LIEFERART.ID = CASE WHEN T_KAT_ADRESS.IST_AUSGANGSRECHNUNG = 1 THEN " &
-                "ADR.ID_T_LIEFERART_VK ELSE ADR.ID_T_LIEFERART_VK END " &
+                "ADR.ID_T_LIEFERART_VK ELSE ADR.ID_T_LIEFERART_EK END " &
                 "WHERE ADR.ID = " & IdAdr)
                 ' Rows(0) requires the partner row to exist. The Tag keeps the payment-terms id
                 ' for the long-text lookup below. A NULL id gives "".
