@@ -146,7 +146,7 @@ Partial Public Class ucVertragKopf_edit
                 ' blank rather than showing the previous contract's position.
                 uctGeoPositionLatES.Value = ""
                 uctGeoPositionLongES.Value = ""
-                If tbVertragKopf("LATITUDE").ToString <> "" Or tbVertragKopf("LONGITUDE").ToString <> "" Then
+                If tbVertragKopf("LATITUDE").ToString <> "" And tbVertragKopf("LONGITUDE").ToString <> "" Then
                     ' Stored coordinates are in the row's own SRID and are converted to WGS84 for
                     ' display. The SRID column must hold an integer, because CInt fails on an
                     ' empty value.
