@@ -23,7 +23,7 @@ Public Class ucVertragKopf_info
         Dim ColString As Collection = c_Loc.LoadColString(0, "762,763,764,765,766,767,768,769,770,771,772,773,774,775,776,777,778,779,780,781,782,883,857", "")
 
         Dim dtVK As DataTable = c_Data.Table("midetor_VERTRAG_KOPF_SEL", {c_Data.ParBindInt32("pIdVertragKopf", pIdVertragKopf)})
-        ' A count of zero counts as False, so without a row the label keeps its previous text.
+        ' A count of zero counts as False, so without a row the label is cleared.
         ' Only the first row is shown.
         If dtVK.Rows.Count Then
             Dim rowVK As DataRow = dtVK.Rows(0)
@@ -90,6 +90,8 @@ Public Class ucVertragKopf_info
             Next
             ' The label grows vertically to fit the lines and does not wrap them.
             LabelControl1.Text = strUserInfo
+        Else
+            LabelControl1.Text = ""
         End If
 
 
