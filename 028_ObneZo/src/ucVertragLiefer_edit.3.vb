@@ -195,7 +195,7 @@ Partial Public Class ucVertragLiefer_edit
                 ' Rows without ID_VERTRAG_MENGEN are unit rows. Only the owner collects the
                 ' checked ones into a comma list.
                 If bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(ii), "ID_VERTRAG_MENGEN").ToString = "" Then
-                    If bolRahmenVertrag AndAlso IdAclOrg = C_SharedData.ID_ACL Then
+                    If bolRahmenVertrag AndAlso IdAclOrg = C_SharedData.ID_ACL AndAlso i = 0 Then
                         If CBool(bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(ii), "CHK")) Then
                             strKanal = strKanal & IIf(strKanal = "", "", ",") & bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(ii), "ID")
                         End If
