@@ -166,11 +166,11 @@ Partial Public Class ucVertragLiefer_edit
             strSumIst = ""
             For j As Integer = 0 To bgvPlan.DataRowCount - 1
                 If bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(j), "ID_VERTRAG_MENGEN").ToString = gvMenge.GetRowCellValue(gvMenge.GetRowHandle(i), "ID").ToString Then
-                    If bgvPlan.GetRowCellValue(j, "SOLL_SUMME").ToString <> "" Then
-                        strSumSoll = c_format.to_string(CType(IIf(strSumSoll = "", "0", strSumSoll), Decimal) + CType(bgvPlan.GetRowCellValue(j, "SOLL_SUMME"), Decimal), "0")
+                    If bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(j), "SOLL_SUMME").ToString <> "" Then
+                        strSumSoll = c_format.to_string(CType(IIf(strSumSoll = "", "0", strSumSoll), Decimal) + CType(bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(j), "SOLL_SUMME"), Decimal), "0")
                     End If
-                    If bgvPlan.GetRowCellValue(j, "IST_SUMME").ToString <> "" Then
-                        strSumIst = c_format.to_string(CType(IIf(strSumIst = "", "0", strSumIst), Decimal) + CType(bgvPlan.GetRowCellValue(j, "IST_SUMME"), Decimal), "0")
+                    If bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(j), "IST_SUMME").ToString <> "" Then
+                        strSumIst = c_format.to_string(CType(IIf(strSumIst = "", "0", strSumIst), Decimal) + CType(bgvPlan.GetRowCellValue(bgvPlan.GetRowHandle(j), "IST_SUMME"), Decimal), "0")
                     End If
                 End If
             Next j
