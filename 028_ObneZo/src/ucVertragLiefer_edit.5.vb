@@ -86,6 +86,8 @@ Partial Public Class ucVertragLiefer_edit
         End Select
     End Sub
 
+    Private riChkOhneRahmen As RepositoryItem
+
     Private Sub bgvPlan_CustomRowCellEdit(sender As Object, e As CustomRowCellEditEventArgs) Handles bgvPlan.CustomRowCellEdit
         If e.Column.FieldName <> "CHK" Then
             Exit Sub
@@ -95,7 +97,12 @@ Partial Public Class ucVertragLiefer_edit
             Exit Sub
         End If
         ' Only linked rows get a borderless check editor; unlinked rows keep the default border.
-        e.RepositoryItem.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        ' The borderless copy is made once and then shared by all linked rows.
+        If riChkOhneRahmen Is Nothing Then
+            riChkOhneRahmen = CType(e.RepositoryItem.Clone(), RepositoryItem)
+            riChkOhneRahmen.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+        End If
+        e.RepositoryItem = riChkOhneRahmen
     End Sub
 
     Private Sub bgvPlan_ShowingEditor(sender As Object, e As CancelEventArgs) Handles bgvPlan.ShowingEditor

@@ -47,6 +47,8 @@ namespace DevExpress.XtraEditors.Repository
         public virtual string GetDisplayText(object editValue) { return DisplayFormat.GetDisplayText(editValue); }
         /// <summary>An editor for these settings' kind of value (a text editor here).</summary>
         public virtual BaseEdit CreateEditor() { return new TextEdit(); }
+        /// <summary>A copy of these settings; its own properties can then be changed alone.</summary>
+        public virtual object Clone() { return MemberwiseClone(); }
         public void BeginInit() { }
         public void EndInit() { }
     }
