@@ -18,6 +18,8 @@ Partial Public Class ucVertragMengen_edit
         End Get
     End Property
 
+    Private bolDragInit As Boolean = False
+
     Public Sub Run(ByRef pIdVertragKopfByRef As Integer, ByVal pReadOnly As Boolean, ByVal pNew As Boolean, ByVal pTypKatAdr As String)
         IdVertragKopf = pIdVertragKopfByRef
         bolReadOnly = pReadOnly
@@ -74,9 +76,9 @@ Partial Public Class ucVertragMengen_edit
         ' schnellSelektion_Get ORs them back in when the other length bound is empty.
         defaultBisPflicht = ucnLaengeBis.ValueRequired
         defaultVonPflicht = ucnLaengeVon.ValueRequired
-        ' Drag-and-drop is attached at most once, because bolInit is cleared below. If the first
-        ' run is read-only, reordering stays off on later runs too.
-        If bolInit AndAlso Not pReadOnly Then
+        ' Drag-and-drop is attached at most once, on the first run that is not read-only.
+        If Not bolDragInit AndAlso Not pReadOnly Then
+            bolDragInit = True
             Dim behaviorManager As DevExpress.Utils.Behaviors.BehaviorManager = New DevExpress.Utils.Behaviors.BehaviorManager(Me.components)
             behaviorManager.Attach(Of DevExpress.Utils.DragDrop.DragDropBehavior)(gvMengen, Sub(behavior)
                                                                                            behavior.Properties.AllowDrop = True
@@ -393,17 +395,17 @@ Partial Public Class ucVertragMengen_edit
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Buttons that act on a line need a focused row with a non-null ID. With an empty grid or
         ' no data row they stay disabled.
-        bbiBearbeiten.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
+        bbiBearbeiten.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue
-        bbiLoschen.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
-        bbiKopieren.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
-        bbiUp.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
-        bbiDown.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
+        bbiLoschen.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiKopieren.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiUp.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiDown.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
 
-        bbiSerienAnderung.Enabled = Not bolReadOnly And pValue And IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
+        bbiSerienAnderung.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
         ' The selection button stays usable while editing, or when a saved line is focused.
-        sbSelektion.Enabled = Not pValue Or IsDBNull(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID")) = False
+        sbSelektion.Enabled = Not pValue Or IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
 
         bbiClose.Enabled = pValue
         bbiWeiter.Enabled = pValue
