@@ -72,7 +72,7 @@ Partial Public Class ucVertragMengen_edit
             End If
             ' Skalar prüfen 
             If ucnLaengeVon.Value <> "" AndAlso ucnLaengeBis.Value <> "" Then
-                If CInt(ucnLaengeBis.Value) < CInt(ucnLaengeVon.Value) Then
+                If CDbl(ucnLaengeBis.Value) < CDbl(ucnLaengeVon.Value) Then
                     ' {0} bis muss größer oder gleich {1} von sein 
                     C_MssgBox.Meldung("FE-GL-35" & "{" & ucnLaengeBis.ValueCaption & "}", ucMssgBoxTyp.OK, "", "")
                     ucnLaengeBis.Focus()
@@ -278,10 +278,11 @@ Partial Public Class ucVertragMengen_edit
             C_Data.ExecuteSQL("UPDATE VERTRAG_MENGEN SET ORDNUNG = (SELECT MAX(ORDNUNG)+1 FROM VERTRAG_MENGEN WHERE ID_VERTRAG = " & IdVertragKopf & "),BEZEICHNUNG = " &
                               IIf(DT.Rows(index)("BEZEICHNUNG").ToString = "", "NULL", " '" & Replace(DT.Rows(index)("BEZEICHNUNG").ToString, "'", "''") & "' ") & "," &
                               "SELEKTION_NG  = " & IIf(DT.Rows(index)("SELEKTION_NG").ToString = "", "NULL", " '" & Replace(DT.Rows(index)("SELEKTION_NG").ToString, "'", "''") & "' ") & "," &
-                              "MENGE = " & IIf(DT.Rows(index)("MENGE").ToString = "", "NULL", DT.Rows(index)("MENGE")) & "," &
+                              "MENGE = " & IIf(DT.Rows(index)("MENGE").ToString = "", "NULL", Convert.ToString(DT.Rows(index)("MENGE"), System.Globalization.CultureInfo.InvariantCulture)) & "," &
                               "ID_T_ME = " & IIf(DT.Rows(index)("ID_T_ME").ToString = "", "NULL", DT.Rows(index)("ID_T_ME")) &
                               ", ID_T_RELTABLE1 = " & IIf(DT.Rows(index)("ID_T_RELTABLE1").ToString = "", "NULL", DT.Rows(index)("ID_T_RELTABLE1")) &
                               ", ID_T_HABART = " & IIf(DT.Rows(index)("ID_T_HABART").ToString = "", "NULL", DT.Rows(index)("ID_T_HABART")) &
+                              ", ARTIKEL_BESCHREIBUNG = " & IIf(DT.Rows(index)("ARTIKEL_BESCHREIBUNG").ToString = "", "NULL", " '" & Replace(DT.Rows(index)("ARTIKEL_BESCHREIBUNG").ToString, "'", "''") & "' ") &
                               " WHERE ID = " & id_vertrag_mengen)
             IDs = IDs & IIf(IDs = "", "", ",") & id_vertrag_mengen
         Next
