@@ -46,7 +46,8 @@ Partial Public Class ucVertragMengen_edit
         If uctAbfOrtName.Value <> "" Then
             items = Split(uctAbfOrtName.Value, ",")
             For counter = 0 To UBound(items)
-                dtHelp = C_Data.Table("SELECT ID FROM T_HOLZSORTE WHERE UPPER(KURZ) = '" & UCase(items(counter).Replace("'", "''").Trim) & "'")
+                dtHelp = C_Data.Table("SELECT ID FROM ADR_LAGERPLATZ WHERE UPPER(LAGERNAME) = '" & UCase(items(counter).Replace("'", "''").Trim) & "'" &
+                    " AND ID_ADR IN (SELECT ID_ADR_KU FROM VERTRAG_KOPF WHERE VERTRAG_KOPF.ID IN ( " & IdVertragKopf & "))")
                 If dtHelp.Rows.Count > 0 Then
                     id_hsorte &= IIf(id_hsorte = "", "", ",") & dtHelp.Rows(0)("ID")
                 End If
@@ -140,9 +141,9 @@ Partial Public Class ucVertragMengen_edit
             RefreshGrid(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"))
             If fVertrag_SerienAnderung.bolCopy Then
                 ' The refresh can change row handles, so each selected ID is located again. Each
-                ' search starts at the handle found for the previous ID.
+                ' search starts at the first row, as the rows may have been selected in any order.
                 For r = arr_SelectedRowsHandles.GetLowerBound(0) To arr_SelectedRowsHandles.GetUpperBound(0)
-                    index = gvMengen.LocateByDisplayText(index, gvMengen.Columns.Item("ID"), CInt(arr_IDs.Split(","c)(r)))
+                    index = gvMengen.LocateByDisplayText(0, gvMengen.Columns.Item("ID"), CInt(arr_IDs.Split(","c)(r)))
                     arr_SelectedRowsHandles(r) = index
                 Next
             End If
