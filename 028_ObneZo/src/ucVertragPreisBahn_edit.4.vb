@@ -103,7 +103,7 @@ Partial Public Class ucVertragPreisBahn_edit
             If Not ucnKMVon.Value = "" And Not ucnKmBis.Value = "" Then
                 ' When the end is below the start, the user is told and the form stays in edit
                 ' mode.
-                If CInt(ucnKmBis.Value) < CInt(ucnKMVon.Value) Then
+                If c_format.to_decimal(ucnKmBis.Value) < c_format.to_decimal(ucnKMVon.Value) Then
                     LanviVo.C_MssgBox.Meldung("FE-GL-35{" & ucnKmBis.ValueCaption & "}")
                     ucnKmBis.Focus()
                     Exit Sub
