@@ -47,7 +47,7 @@ Partial Public Class ucVertragPreisBahn_edit
                                  " KM_BIS = " & If(dtVertrag.Rows(i).Item("KM_BIS").ToString = "", "NULL", Replace(dtVertrag.Rows(i).Item("KM_BIS").ToString, ",", ".")) & "," &
                                  " ID_T_BAHN_STATION = " & If(dtVertrag.Rows(i).Item("ID_T_BAHN_STATION").ToString = "", "NULL", dtVertrag.Rows(i).Item("ID_T_BAHN_STATION").ToString) & "," &
                                  " DATUM_GUELTIG_BIS = " & If(dtVertrag.Rows(i).Item("DATUM_GUELTIG_BIS").ToString = "", "NULL", c_format.TransDate_toSQL(c_format.to_string(dtVertrag.Rows(i).Item("DATUM_GUELTIG_BIS").ToString, "dd.MM.yyyy"))) & "," &
-                                 " NICHT_DRUCKEN = " & IIf(uccNichtDrucken.ValueChecked, 1, 0) & "," &
+                                 " NICHT_DRUCKEN = " & If(Not IsDBNull(dtVertrag.Rows(i).Item("NICHT_DRUCKEN")) AndAlso CBool(dtVertrag.Rows(i).Item("NICHT_DRUCKEN")), 1, 0) & "," &
                                  " PREIS = " & If(dtVertrag.Rows(i).Item("PREIS").ToString = "", "NULL", Replace(dtVertrag.Rows(i).Item("PREIS").ToString, ",", ".")) &
                                  " WHERE ID = " & lngIDNEW)
 
