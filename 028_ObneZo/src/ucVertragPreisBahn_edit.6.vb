@@ -34,9 +34,9 @@ Partial Public Class ucVertragPreisBahn_edit
             If ifmPbSAnd.bolCopy Then
                 For i As Integer = selectedPreis.GetLowerBound(0) To selectedPreis.GetUpperBound(0)
                     ' The i-th entry of selID must belong to selectedPreis(i). The search starts
-                    ' at the previous match's handle. CInt tolerates the leading space left by
+                    ' at the first row handle. CInt tolerates the leading space left by
                     ' Split.
-                    posID = gvPreis.LocateByDisplayText(posID, gvPreis.Columns("ID"), CInt(selID.Split(",")(i)))
+                    posID = gvPreis.LocateByDisplayText(0, gvPreis.Columns("ID"), CInt(selID.Split(",")(i)))
                     'Merke die neue Rowhandle
                     selectedPreis(i) = posID
                 Next
