@@ -282,7 +282,7 @@ Partial Public Class ucVertragPreis_edit
 
                         ' Both difference columns are read-only and are placed only if their
                         ' band exists on the view.
-                        If gvPreis.Bands("gbSum") IsNot Nothing Then
+                        If gvPreis.Bands("gbSUM") IsNot Nothing Then
                             If Not gvPreis.Bands("gbSUM").Columns.Contains(.Columns(liCtr)) Then
                                 gvPreis.Bands("gbSUM").Columns.Add(.Columns(liCtr))
                             End If
