@@ -293,19 +293,19 @@ Partial Public Class ucVertragPreis_edit
         JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Row-bound actions need a focused row whose ID is not DBNull.
-        bbiBearbeiten.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
+        bbiBearbeiten.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue
-        bbiLoschen.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
-        bbiKopieren.Enabled = ((Not bolReadOnly) And pValue And Not IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID")))
-        bbiUp.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
-        bbiDown.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
-        btsiEdit.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
-        bbiSerienAnderung.Enabled = ((Not bolReadOnly) And pValue And Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
+        bbiLoschen.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        bbiKopieren.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        bbiUp.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        bbiDown.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        btsiEdit.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        bbiSerienAnderung.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
 
         ' In edit mode the selection button is always usable; in view mode only on a row with an
         ' ID.
-        sbSelektion.Enabled = (Not pValue Or Not (IsDBNull(gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID"))))
+        sbSelektion.Enabled = (Not pValue Or FocusedRowHasID())
 
         With gvPreis
             If gvPreis.IsFindPanelVisible Then
@@ -373,6 +373,11 @@ Partial Public Class ucVertragPreis_edit
             pValue = Replace(pValue, " ,", ",")
         Loop
         StrIns = pValue
+    End Function
+
+    Private Function FocusedRowHasID() As Boolean
+        Dim lId As Object = gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID")
+        Return lId IsNot Nothing AndAlso Not IsDBNull(lId)
     End Function
 
 End Class
