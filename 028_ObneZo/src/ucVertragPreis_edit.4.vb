@@ -51,7 +51,7 @@ Partial Public Class ucVertragPreis_edit
                 Exit Sub
             End If
 
-            If ucnLaengeVon.Value <> "" AndAlso ucnLaengeBis.Value <> "" AndAlso CInt(ucnLaengeBis.Value) < CInt(ucnLaengeVon.Value) Then
+            If ucnLaengeVon.Value <> "" AndAlso ucnLaengeBis.Value <> "" AndAlso CDbl(ucnLaengeBis.Value) < CDbl(ucnLaengeVon.Value) Then
                 C_MssgBox.Meldung("FE-GL-35{" & ucnLaengeBis.ValueCaption & "}", ucMssgBoxTyp.BoxOK, "", "")
                 ucnLaengeBis.Focus()
                 Exit Sub
