@@ -45,8 +45,8 @@ Partial Public Class ucVertragPreis_edit
                                   ", SELEKTION_NG  = " & If(dt.Rows(i)("SELEKTION_NG").ToString = "", "NULL", " '" & Replace(dt.Rows(i)("SELEKTION_NG").ToString, "'", "''") & "' ") &
                                   ", ID_T_ME = " & If(dt.Rows(i)("ID_T_ME").ToString = "", "NULL", CStr(dt.Rows(i)("ID_T_ME"))) &
                                   ", ID_T_MWST = " & If(dt.Rows(i)("ID_T_MWST").ToString = "", "NULL", CStr(dt.Rows(i)("ID_T_MWST"))) &
-                                  ",IST_ZU_ABSCHLAG = " & IIf(uccZuAbschlag.ValueChecked, 1, 0) &
-                                    ",NICHT_DRUCKEN = " & IIf(uccNichtDrucken.ValueChecked, 1, 0) &
+                                  ",IST_ZU_ABSCHLAG = (SELECT Q.IST_ZU_ABSCHLAG FROM VERTRAG_PREIS Q WHERE Q.ID = " & CStr(dt.Rows(i)("ID")) & ")" &
+                                    ",NICHT_DRUCKEN = (SELECT Q.NICHT_DRUCKEN FROM VERTRAG_PREIS Q WHERE Q.ID = " & CStr(dt.Rows(i)("ID")) & ")" &
                                   ", PREIS = " & If(dt.Rows(i)("PREIS").ToString = "", "NULL", Replace(dt.Rows(i)("PREIS").ToString, ",", ".")) &
                                   ", ZOPF_MIN = " & IIf(dt.Rows(i)("ZOPF_MIN").ToString = "", "NULL", Replace(dt.Rows(i)("ZOPF_MIN").ToString, ",", ".")) &
                                   ", ZOPF_MAX = " & IIf(dt.Rows(i)("ZOPF_MAX").ToString = "", "NULL", Replace(dt.Rows(i)("ZOPF_MAX").ToString, ",", ".")) &
@@ -95,7 +95,7 @@ Partial Public Class ucVertragPreis_edit
         Next
 
         For n As Integer = 0 To UBound(STR)
-            If STR(n) = "" Then Exit For
+            If STR(n) = "" Then Continue For
 
             Dim dt As DataTable = C_Data.Table("SELECT KURZ FROM T_HOLZART WHERE ISNULL(T_HOLZART.UNZULASSIG,0)=0 AND UPPER(KURZ) =  '" & UCase(STR(n).Replace("'", "''").Trim) & "'")
             If dt.Rows.Count > 0 Then
@@ -154,7 +154,7 @@ Partial Public Class ucVertragPreis_edit
 
 
         For n As Integer = 0 To UBound(STR)
-            If STR(n) = "" Then Exit For
+            If STR(n) = "" Then Continue For
 
             Dim dt As DataTable = C_Data.Table("SELECT KURZ FROM T_HOLZSORTE WHERE UPPER(KURZ) =  '" & UCase(STR(n).Replace("'", "''").Trim) & "' AND ISNULL(UNZULASSIG,0)=0")
             If dt.Rows.Count > 0 Then
@@ -211,7 +211,7 @@ Partial Public Class ucVertragPreis_edit
             Next
         Next
         For n As Integer = 0 To UBound(STR)
-            If STR(n) = "" Then Exit For
+            If STR(n) = "" Then Continue For
             Dim dt As DataTable = C_Data.Table("SELECT KURZ FROM T_GKL WHERE UPPER(KURZ) =  '" & UCase(STR(n).Replace("'", "''").Trim) & "' AND ISNULL(UNZULASSIG,0)=0")
             If dt.Rows.Count > 0 Then
                 TEMP = TEMP & IIf(TEMP = "", "", ", ") & dt.Rows(0)("KURZ")
@@ -265,7 +265,7 @@ Partial Public Class ucVertragPreis_edit
             Next
         Next
         For n As Integer = 0 To UBound(STR)
-            If STR(n) = "" Then Exit For
+            If STR(n) = "" Then Continue For
             Dim dt As DataTable = C_Data.Table("SELECT KURZ FROM T_STKL WHERE UPPER(KURZ) =  '" & UCase(STR(n).Replace("'", "''").Trim) & "' AND ISNULL(UNZULASSIG,0)=0")
             If dt.Rows.Count > 0 Then
                 TEMP = TEMP & IIf(TEMP = "", "", ", ") & dt.Rows(0)("KURZ")
