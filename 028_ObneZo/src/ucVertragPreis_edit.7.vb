@@ -105,13 +105,17 @@ Partial Public Class ucVertragPreis_edit
             ' The second caption line is shown bold under the first. The minimum width fits the
             ' wider of both lines plus 7 pixels.
             .Caption = pCap1 & IIf(pCap2 = "", "", "<br><b>") & pCap2
-            .MinWidth = gcPreis.CreateGraphics().MeasureString(pCap1, .AppearanceHeader.Font).Width + 7
+            Using G1 As Graphics = gcPreis.CreateGraphics()
+                .MinWidth = G1.MeasureString(pCap1, .AppearanceHeader.Font).Width + 7
+            End Using
             If pCap2 <> "" Then
                 ' Tag "1" or "0" records IST_PREIS, and the image index follows the same flag.
                 .Tag = IIf(pIstPreis, 1, 0).ToString
                 .ImageOptions.Image = ImageCollection1.Images.Item(IIf(pIstPreis, 0, 1))
                 Dim TmpMinWidth As Integer
-                TmpMinWidth = gcPreis.CreateGraphics().MeasureString(pCap2, New Font(.AppearanceHeader.Font, FontStyle.Bold)).Width + 7
+                Using G2 As Graphics = gcPreis.CreateGraphics(), BoldFont As New Font(.AppearanceHeader.Font, FontStyle.Bold)
+                    TmpMinWidth = G2.MeasureString(pCap2, BoldFont).Width + 7
+                End Using
                 If .MinWidth < TmpMinWidth Then
                     .MinWidth = TmpMinWidth
                 End If
