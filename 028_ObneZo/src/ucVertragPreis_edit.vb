@@ -17,6 +17,7 @@ Partial Public Class ucVertragPreis_edit : Inherits ucBaseVertragPreis_Edit
 
     Private bolLoad As Boolean = True 'Daten werden noch geladen
     Private bolInit As Boolean = True 'Fenster wird zum ersten Mal initialisiert
+    Private bolDragInit As Boolean = False 'Drag and Drop wurde angehängt
     Private defaultVonPflicht As Boolean = False
     Private defaultBisPflicht As Boolean = False
     Private ReadOnly ColString As Collection = MidetorLocCore.C_Loc.LoadColString(0, "752,2879,1385", "")
@@ -139,9 +140,9 @@ Partial Public Class ucVertragPreis_edit : Inherits ucBaseVertragPreis_Edit
             EnableButtons(Not IsEditing)
         End If
 
-        ' The drag behavior is attached only on the first Run; if that Run was read-only, later
-        ' editable Runs get no drag and drop.
-        If bolInit AndAlso Not pReadOnly Then
+        ' The drag behavior is attached only on the first editable Run; read-only Runs before it
+        ' do not attach it.
+        If Not bolDragInit AndAlso Not pReadOnly Then
             ' Created on components so it is disposed together with the form's other components.
             Dim dragBehaviorManager As BehaviorManager = New BehaviorManager(Me.components)
             dragBehaviorManager.Attach(Of DragDropBehavior)(Me.gvPreis, Sub(behavior)
@@ -151,6 +152,7 @@ Partial Public Class ucVertragPreis_edit : Inherits ucBaseVertragPreis_Edit
                                                                             AddHandler behavior.DragDrop, AddressOf Behavior_DragDrop
                                                                             AddHandler behavior.DragOver, AddressOf Behavior_DragOver
                                                                         End Sub)
+            bolDragInit = True
         End If
 
         ' Set after the drag setup so the one-time steps above do not repeat.
