@@ -170,7 +170,7 @@ Public Class ucVertragUnterschrift
         uccFreigabe.ValueLock = IsSystem
 
         If isEditMode Then
-            uctBezeichnung.ValueLock = AllowEditUnterschrift()
+            uctBezeichnung.ValueLock = Not AllowEditUnterschrift()
             ucUnterschrift.EnableUnterschrift(AllowEditUnterschrift)
 
         Else
@@ -231,6 +231,14 @@ Public Class ucVertragUnterschrift
 
     Public Function SaveData() As Boolean
 
+        ' This runs first, so a changed user wipes the previous image, caption, date and user before the writes below.
+        If IdUserUnterschrift <> CInt("0" & uchBenutzer.ValueID) Then
+            C_Data.ExecuteSQL($"UPDATE VERTRAG_KOPF SET {GetColumnName("UNTERSCHRIFT")} = NULL, {GetColumnName("UNTERSCHRIFT_BEZEICHNUNG")} = NULL , " +
+                              $" {GetColumnName("DATUM_ANDERUNG_UNTERSCHRIFT")} = NULL, {GetColumnName("ID_USERS_UNTERSCHRIFT")} = NULL " +
+                              " WHERE ID = " + CStr(IdVertragKopf))
+
+        End If
+
         ' This runs for every user. The image and caption below are written only when the user is
         ' permitted.
         C_Data.Table("UPDATE VERTRAG_KOPF SET " +
@@ -253,15 +261,6 @@ Public Class ucVertragUnterschrift
                          " WHERE ID =" + CStr(IdVertragKopf))
 
         End If
-
-        ' This runs last, so a changed user wipes the image, caption, date and user written above.
-        If IdUserUnterschrift <> CInt("0" & uchBenutzer.ValueID) Then
-            C_Data.ExecuteSQL($"UPDATE VERTRAG_KOPF SET {GetColumnName("UNTERSCHRIFT")} = NULL, {GetColumnName("UNTERSCHRIFT_BEZEICHNUNG")} = NULL , " +
-                              $" {GetColumnName("DATUM_ANDERUNG_UNTERSCHRIFT")} = NULL, {GetColumnName("ID_USERS_UNTERSCHRIFT")} = NULL " +
-                              " WHERE ID = " + CStr(IdVertragKopf))
-
-        End If
-
 
         ' Reloads IdUserUnterschrift, so the next save compares against the stored state.
         RefreshData()
