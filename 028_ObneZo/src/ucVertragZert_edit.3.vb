@@ -161,11 +161,11 @@ Partial Public Class ucVertragZert_edit
                 If serie.bolCopy Then
                     Dim rowHandle As Integer
                     For j As Integer = selected.GetLowerBound(0) To selected.GetUpperBound(0)
-                        ' Looks each old ID up again after the refresh, searching onward from the
-                        ' handle found for the previous ID. The order of IDs in strWhere matches
-                        ' the order of selected, and CInt accepts the leading space left by the ",
-                        ' " separator.
-                        rowHandle = Me.gvZert.LocateByDisplayText(rowHandle, gvZert.Columns.Item("ID"), CInt(strWhere.Split(",")(j)))
+                        ' Looks each old ID up again after the refresh, searching from the first
+                        ' row, as the rows may have been selected in any order. The order of IDs in
+                        ' strWhere matches the order of selected, and CInt accepts the leading
+                        ' space left by the ", " separator.
+                        rowHandle = Me.gvZert.LocateByDisplayText(0, gvZert.Columns.Item("ID"), CInt(strWhere.Split(",")(j)))
                         selected(j) = rowHandle
                     Next
                 End If
@@ -329,9 +329,10 @@ Partial Public Class ucVertragZert_edit
         If docBlob IsNot Nothing Then
             Try
                 ' FileMode.Create overwrites any file of that name.
-                Dim num As New IO.FileStream(strFile, IO.FileMode.Create, IO.FileAccess.Write)
-                num.Write(docBlob, 0, docBlob.Length)
-                num.Close()
+                Using num As New IO.FileStream(strFile, IO.FileMode.Create, IO.FileAccess.Write)
+                    num.Write(docBlob, 0, docBlob.Length)
+                    num.Close()
+                End Using
 
                 JalviVia.C_PrintXtra.OpenFile(strFile)
             Catch ex As Exception
