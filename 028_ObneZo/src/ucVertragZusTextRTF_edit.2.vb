@@ -68,9 +68,9 @@ Partial Public Class ucVertragZusTextRTF_edit
         If Not bolEdit Then
             'RefreshData - Anzeigen im Read-Only Modus
             RefreshData(ID_VertragKopf)
-            'Bausteine
-            FillTextBausteine()
         End If
+        'Bausteine
+        FillTextBausteine()
 
         LoadFormStrings(Me, True)
         Call New C_FormAction(Me).InitCustomActionMenu()
