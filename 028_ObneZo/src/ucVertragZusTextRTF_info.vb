@@ -94,7 +94,7 @@ Public Class ucVertragZusTextRTF_info
 
     Private Sub lueVorlageZusText_EditValueChanged(sender As Object, e As EventArgs) Handles lueVorlageZusText.EditValueChanged
         If bolLoad Then Exit Sub
-        If Me.lueVorlageZusText.GetColumnValue("ID").ToString = "" Then Exit Sub
+        If Convert.ToString(Me.lueVorlageZusText.GetColumnValue("ID")) = "" Then Exit Sub
         ' Empty or 0 means no template was chosen, so nothing is copied.
         If Me.lueVorlageZusText.GetColumnValue("ID").ToString = "0" Then Exit Sub
         C_DATA.ExecuteSQL(" UPDATE VERTRAG_KOPF SET " &
