@@ -73,7 +73,7 @@ Public Class ucVertrag_info
                     ' line after it.
                     lRcLine1.Add("<size=+1><b>" & lList("762") & ": " & lRow(i).ToString & "</b><size=-1><br>")
                 Case "LANG"
-                    lRcLine1.Add("<b>" & lList("763") & ": <b>" & lRow(i).ToString & "</b>")
+                    lRcLine1.Add("" & lList("763") & ": <b>" & lRow(i).ToString & "</b>")
                 Case "DATUM_VERTRAG"
                     lRcLine1.Add("" & lList("764") & ": <b>" & c_format.to_string(lRow(i).ToString, "dd.MM.yyyy") & "</b>")
                 Case "DATUM_NETTO"
