@@ -122,7 +122,11 @@ Public Class ucWeekPlan
     End Sub
 
     Private Sub ListBoxControl_DraOver(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles ListBoxControl3.DragOver, ListBoxControl2.DragOver, ListBoxControl1.DragOver, ListBoxControl5.DragOver, ListBoxControl4.DragOver
-        e.Effect = System.Windows.Forms.DragDropEffects.Copy
+        If e.Data.GetDataPresent(GetType(MyList)) Then
+            e.Effect = System.Windows.Forms.DragDropEffects.Copy
+        Else
+            e.Effect = System.Windows.Forms.DragDropEffects.None
+        End If
     End Sub
     Public Class C_WeekPlanDraw
 
@@ -144,10 +148,11 @@ Public Class ucWeekPlan
             Catch ex As Exception
                 c = Color.FromName(e.Item.tag)
             End Try
-            Dim brush As Brush = New SolidBrush(c)
-            Dim rect As Rectangle = e.Bounds
-            e.Cache.FillRectangle(brush, rect)
-            e.Cache.DrawString(e.Item.ToString(), New Font("Segoe UI", 10), Brushes.Black, rect)
+            Using brush As Brush = New SolidBrush(c), fnt As New Font("Segoe UI", 10)
+                Dim rect As Rectangle = e.Bounds
+                e.Cache.FillRectangle(brush, rect)
+                e.Cache.DrawString(e.Item.ToString(), fnt, Brushes.Black, rect)
+            End Using
             ' Marking the draw as handled stops the list box from painting the default item over
             ' this fill and text.
             e.Handled = True ' (the stand-in has no DevExpress.XtraEditors.Drawing, whose name would hide System.Drawing)
