@@ -129,7 +129,7 @@ Partial Public Class ucZusTextRTF_info
     Private Sub lueVorlageZusText_EditValueChanged(sender As Object, e As EventArgs) Handles lueVorlageZusText.EditValueChanged
         If Not bolLoad Then
             ' An empty or 0 ID writes nothing, so the record keeps its text.
-            If lueVorlageZusText.GetColumnValue("ID").ToString <> "" And lueVorlageZusText.GetColumnValue("ID").ToString <> "0" Then
+            If Convert.ToString(lueVorlageZusText.GetColumnValue("ID")) <> "" And Convert.ToString(lueVorlageZusText.GetColumnValue("ID")) <> "0" Then
                 Dim strUpdate As String = ""
 
                 Select Case strTable
