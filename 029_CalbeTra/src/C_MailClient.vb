@@ -128,9 +128,11 @@ Public Class C_MailClient
         End If
 
         Dim vAttachmentList As New List(Of String)
+        Dim vOriginalMailData As C_MailData = _mailData
         For i = 0 To vMsgSplited.Count - 1
             ' _mailData is replaced by each part because the send routines and
-            ' CreateMailContent read only _mailData. After the loop it holds the last part.
+            ' CreateMailContent read only _mailData. When the send ends it is set back to the
+            ' original mail.
             _mailData = vMsgSplited(i)
             vAttachmentList.AddRange(_mailData.MailAttachment)
 
@@ -144,9 +146,10 @@ Public Class C_MailClient
                 vContent = CreateMailContent()
                 vResult = Me.Send_Client_Net(vContent)
             End If
-            ' A failed part stops the loop. Parts already sent stay sent, and _mailData is
-            ' left on the failed part, whose failure event was raised inside the send routine.
+            ' A failed part stops the loop. Parts already sent stay sent; the failure event was
+            ' raised inside the send routine.
             If vResult = False Then
+                _mailData = vOriginalMailData
                 resV = False
                 Return resV
             End If
@@ -158,6 +161,7 @@ Public Class C_MailClient
         If vResult = True Then
             RaiseEvent OnEmailSended(_mailData, True, "")
         End If
+        _mailData = vOriginalMailData
 
         resV = vResult
         Return resV
@@ -199,7 +203,7 @@ Public Class C_MailClient
                 ' file of 512 bytes or less counts as 0 and a 1536-byte file counts as 2.
                 vFileSize = CLng(FileLen(vFile) / 1024)
                 Dim vAddNewMail As Boolean = False
-                ' A single file at or above the limit is still sent, alone in a new part; it
+                ' A single file at or above the limit is still sent, alone in its own part; it
                 ' is never dropped or cut. Example with limit 10240: files of 6000 and 5000
                 ' KiB give 6000 in the current part, then 6000 + 5000 = 11000 reaches the
                 ' limit, so the 5000 file starts the next part.
@@ -208,7 +212,7 @@ Public Class C_MailClient
                 ElseIf vSumFilesSize + vFileSize >= vMaxAttachmentSize Then
                     vAddNewMail = True
                 End If
-                If vAddNewMail = True Then
+                If vAddNewMail = True AndAlso vResult(vResult.Count - 1).MailAttachment.Count > 0 Then
                     Dim vMailDataAdditional = pDataItem.CopyValues
                     vMailDataAdditional.MailAttachment = New List(Of String)
                     vResult.Add(vMailDataAdditional)
@@ -471,24 +475,28 @@ Public Class C_MailClient
         End If
         Try
             vSmtp.Send(pMsg)
+            Me.CleaErrors()
             ' The EML copy is written only after a successful send, and a failed export does
-            ' not fail the send.
+            ' not fail the send; its error stays recorded.
             If _mailData.MailEmlFilePath <> "" Then
                 'Export de E-Mail nach eml eine E-Mail
                 SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
             End If
 
-            pMsg.Dispose()
-            vSmtp.Dispose()
             Send_Client_Net = True
-            ' Clearing here also drops any error SaveMsgFile recorded for the EML export.
-            Me.CleaErrors()
         Catch ex As SmtpException
             Me.AddErrorMsg("Net.Smtp Fehler: " & vbCrLf & vbCrLf & ex.ToString())
             RaiseEvent OnEmailSended(_mailData, False, ex.Message)
         Catch ex As Exception
             Me.AddErrorMsg("Net. Fehler: " & vbCrLf & vbCrLf & ex.ToString())
             RaiseEvent OnEmailSended(_mailData, False, ex.Message)
+        Finally
+            ' The prepared body view belongs to the mail data and is reused by later messages.
+            If _mailData.IsBodyView Then
+                pMsg.AlternateViews.Remove(_mailData.MailBodyView)
+            End If
+            pMsg.Dispose()
+            vSmtp.Dispose()
         End Try
     End Function
 
@@ -636,6 +644,7 @@ Public Class C_MailClient
             End If
             Try
                 vSmtpClient.Send(vMessage)
+                Me.CleaErrors()
                 ' The EML file is written from pMsg, not from the MIME message, so the urgent
                 ' priority set on vMessage does not appear in it.
                 If _mailData.MailEmlFilePath <> "" Then
@@ -644,7 +653,6 @@ Public Class C_MailClient
                 End If
                 ' Disconnect(True) ends the session with QUIT before the client is disposed.
                 vSmtpClient.Disconnect(True)
-                Me.CleaErrors()
                 Send_Client_MailKit = True
 
             Catch ex As MailKit.Net.Smtp.SmtpCommandException
@@ -952,7 +960,7 @@ Public Class C_MailClient
               .RedirectUri = _mailSettings.OAuthRedirectUri
           }
 
-            Dim app = Microsoft.Identity.Client.ConfidentialClientApplicationBuilder.Create(_mailSettings.AplicationClientId).WithAuthority(Microsoft.Identity.Client.AzureCloudInstance.AzurePublic, _mailSettings.AplicationTenantId, True).Build()
+            Dim app = If(String.IsNullOrEmpty(_mailSettings.AplicationSecret), Nothing, Microsoft.Identity.Client.ConfidentialClientApplicationBuilder.Create(_mailSettings.AplicationClientId).WithAuthority(Microsoft.Identity.Client.AzureCloudInstance.AzurePublic, _mailSettings.AplicationTenantId, True).WithClientSecret(_mailSettings.AplicationSecret).Build())
             ' A new public client is built on every call, so MSAL's in-memory cache does not
             ' carry over between calls. The shared dictionary is the only reuse of tokens.
             Dim publicClientApp = Microsoft.Identity.Client.PublicClientApplicationBuilder.CreateWithApplicationOptions(options).Build()
