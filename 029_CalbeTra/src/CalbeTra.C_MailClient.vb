@@ -61,8 +61,11 @@ Partial Public Class C_MailClient
         .RedirectUri = _mailSettings.OAuthRedirectUri
       }
 
-      Dim _appOption = ConfidentialClientApplicationBuilder.Create(_mailSettings.AplicationClientId).
-      WithAuthority(AzureCloudInstance.AzurePublic, _mailSettings.AplicationTenantId, True).Build()
+      If Not String.IsNullOrEmpty(_mailSettings.AplicationSecret) Then
+        Dim _appOption = ConfidentialClientApplicationBuilder.Create(_mailSettings.AplicationClientId).
+        WithClientSecret(_mailSettings.AplicationSecret).
+        WithAuthority(AzureCloudInstance.AzurePublic, _mailSettings.AplicationTenantId, True).Build()
+      End If
 
       Dim _publicClientApplication = PublicClientApplicationBuilder.CreateWithApplicationOptions(_publicClientApplicationOptions).Build()
 
@@ -333,6 +336,7 @@ Partial Public Class C_MailClient
       End If
 
       Dim _allAttachments As New List(Of String)
+      Dim _originalMailData As C_MailData = _mailData
 
       For _a = 0 To _newMailItems.Count - 1
 
@@ -351,6 +355,7 @@ Partial Public Class C_MailClient
         End If
 
         If Not _sended Then
+          _mailData = _originalMailData
           Return False
         End If
 
@@ -363,6 +368,7 @@ Partial Public Class C_MailClient
         RaiseEvent OnEmailSended(_mailData, True, "")
       End If
 
+      _mailData = _originalMailData
       _ret = _sended
 
       Return _sended
@@ -490,6 +496,7 @@ Partial Public Class C_MailClient
           attachments.Add(attachment)
         Catch ex As Exception
           Console.WriteLine($"Chyba pri načítaní attachmentu {_mailData.MailAttachment(i)}: {ex.Message}")
+          Throw
         End Try
       End If
     Next
@@ -647,17 +654,13 @@ Partial Public Class C_MailClient
     Try
 
       lSmtpClient.Send(pMsg)
+      CleaErrors()
 
       If _mailData.MailEmlFilePath <> "" Then
         SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
       End If
 
-      pMsg.Dispose()
-      lSmtpClient.Dispose()
-
       _ret = True
-
-      CleaErrors()
 
     Catch ex As SmtpException
 
@@ -668,6 +671,13 @@ Partial Public Class C_MailClient
 
       AddErrorMsg("Net. Fehler: " & vbCrLf & vbCrLf & ex.ToString)
       RaiseEvent OnEmailSended(_mailData, False, ex.Message)
+
+    Finally
+
+      ' The prepared body view belongs to the mail data and is reused by later messages.
+      If _mailData.IsBodyView Then pMsg.AlternateViews.Remove(_mailData.MailBodyView)
+      pMsg.Dispose()
+      lSmtpClient.Dispose()
 
     End Try
 
@@ -993,11 +1003,10 @@ Partial Public Class C_MailClient
         _resultSended = (_sendedError = "")
 
         If _resultSended Then
+          CleaErrors()
           If _mailData.MailEmlFilePath <> "" Then
             SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
           End If
-
-          CleaErrors()
 
         Else
           AddErrorMsg("Graph-Send Fehler: " & "Email could not be sent")
@@ -1102,14 +1111,13 @@ Partial Public Class C_MailClient
       Try
 
         _client.Send(_message)
+        CleaErrors()
 
         If _mailData.MailEmlFilePath <> "" Then
           SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
         End If
 
         _client.Disconnect(True)
-
-        CleaErrors()
 
         _ret = True
 
