@@ -56,7 +56,7 @@ Namespace CommExtensions
             ElseIf Not dateField.HasValue Then
                 Return "NULL"
             Else
-                Return ToSQL(dateField.Value)
+                Return ToSQL_Date(dateField.Value)
             End If
         End Function
         Public Function ToSQL(ByVal dateField As DateOnly?) As String
