@@ -40,7 +40,8 @@ Public Class DateWeekFormatter
                         ' Ends the range at the working week's last day, unlike the full-week
                         ' labels.
                         Dim pLastDay As Date = c_format.GetLastDayOfWorkingWeek(pDate)
-                        Return String.Format("{0} AW {1} - ({2} - {3})", pDate.Year, pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek), pFirstDay.ToString("dd.MM"), pLastDay.ToString("dd.MM"))
+                        Dim pWeek As Integer = pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek)
+                        Return String.Format("{0} AW {1} - ({2} - {3})", If(pDate.Month = 1 AndAlso pWeek > 50, pDate.Year - 1, pDate.Year), pWeek, pFirstDay.ToString("dd.MM"), pLastDay.ToString("dd.MM"))
                     End With
                 End If
 
@@ -51,7 +52,12 @@ Public Class DateWeekFormatter
                         Dim pCalendar As System.Globalization.Calendar = .Calendar
                         Dim pFirstDay As Date = c_format.GetFirstDayOfWeek(pDate)
                         Dim pLastDay As Date = c_format.GetLastDayOfWeek(pDate)
-                        Return String.Format("{0} KW {1} - ({2} - {3})", pDate.Year, pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek), pFirstDay.ToString("dd.MM"), pLastDay.ToString("dd.MM"))
+                        Dim pWeek As Integer = pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek)
+                        Dim pYear As Integer = pDate.Year
+                        If pDate.Month = 1 AndAlso pWeek > 50 Then
+                            pYear -= 1
+                        End If
+                        Return String.Format("{0} KW {1} - ({2} - {3})", pYear, pWeek, pFirstDay.ToString("dd.MM"), pLastDay.ToString("dd.MM"))
                     End With
                 End If
 
@@ -64,12 +70,16 @@ Public Class DateWeekFormatter
                         Dim pLastDay As Date = c_format.GetLastDayOfWeek(pDate)
                         ' The year has two digits here, so a date in 2024 gives "24 KW" and the
                         ' week number.
-                        Return String.Format("{0} KW {1}", pDate.ToString("yy"), pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek))
+                        Dim pWeek As Integer = pCalendar.GetWeekOfYear(pDate, .CalendarWeekRule, .FirstDayOfWeek)
+                        Return String.Format("{0} KW {1}", If(pDate.Month = 1 AndAlso pWeek > 50, pDate.AddYears(-1), pDate).ToString("yy"), pWeek)
                     End With
                 End If
 
-            ' Any other format string is ignored, not applied as a date format.
+            ' Any other format string is applied by the argument itself when it can format.
             Case Else
+                If TypeOf pArg Is IFormattable Then
+                    Return DirectCast(pArg, IFormattable).ToString(pFormatString, CultureInfo.CurrentCulture)
+                End If
                 Return pArg.ToString()
 
         End Select
