@@ -13,6 +13,7 @@ Imports System.IO
 Public Class FtpClient
 	Dim _strError As String = ""
 	Private _clientSftp As SftpClient
+	Private _strSftpWorkDir As String = ""
 	''' <summary>
 	''' Opens the SFTP session lazily and again whenever it has dropped. If it is still not
 	''' connected, it connects once more and polls for up to 10 seconds, then throws
@@ -20,7 +21,12 @@ Public Class FtpClient
 	''' </summary>
 	Private ReadOnly Property ClientSftp As SftpClient
 		Get
-			If _clientSftp Is Nothing OrElse Not _clientSftp.IsConnected Then _clientSftp = GetSFTPConnection()
+			If _clientSftp Is Nothing OrElse Not _clientSftp.IsConnected Then
+				If _clientSftp IsNot Nothing Then _clientSftp.Dispose()
+				_clientSftp = Nothing
+				_clientSftp = GetSFTPConnection()
+				If _strSftpWorkDir <> "" Then _clientSftp.ChangeDirectory(_strSftpWorkDir)
+			End If
 			If Not _clientSftp.IsConnected Then
 				_clientSftp.Connect()
 				Dim dateMax As Date = Date.Now.AddSeconds(10)
@@ -37,7 +43,11 @@ Public Class FtpClient
 	Private _clientFtp As FluentFTP.FtpClient
 	Private ReadOnly Property ClientFtp As FluentFTP.FtpClient
 		Get
-			If _clientFtp Is Nothing OrElse Not _clientFtp.IsConnected Then _clientFtp = GetFTPConnection()
+			If _clientFtp Is Nothing OrElse Not _clientFtp.IsConnected Then
+				If _clientFtp IsNot Nothing Then _clientFtp.Dispose()
+				_clientFtp = Nothing
+				_clientFtp = GetFTPConnection()
+			End If
 			If Not _clientFtp.IsConnected Then
 				_clientFtp.Connect()
 				Dim dateMax As Date = Date.Now.AddSeconds(10)
@@ -245,7 +255,10 @@ Public Class FtpClient
 			Else
 				client = New FluentFTP.FtpClient(_host.UrlHost, Username, Password, CInt(Port))
 			End If
-			' UseSsl only restricts the TLS version to 1.3 here.
+			' UseSsl or an ftps host enables explicit TLS. UseSsl also restricts the TLS version to 1.3.
+			If UseSsl OrElse Host.StartsWith("ftps://") Then
+				client.Config.EncryptionMode = FtpEncryptionMode.Explicit
+			End If
 			If UseSsl Then
 				client.Config.SslProtocols = SslProtocols.Tls13
 			End If
@@ -309,6 +322,7 @@ Public Class FtpClient
 		If UseSFTP Then
 			Try
 				ClientSftp.ChangeDirectory(directory)
+				_strSftpWorkDir = ClientSftp.WorkingDirectory
 			Catch ex As ConnectionException
 				AddErrorMsg("", ex)
 				Return False
@@ -471,12 +485,13 @@ Public Class FtpClient
 			Try
 				' Uploads stop at the first failure. Files already sent stay on the server.
 				For Index As Integer = 0 To paths.Count - 1
-					Dim fs As New FileStream(paths(Index), FileMode.Open)
+					Using fs As New FileStream(paths(Index), FileMode.Open, FileAccess.Read, FileShare.Read)
 					ClientSftp.BufferSize = 4 * 1024 ' bypass Payload error large files
 					' Only the file name is used, so the file lands in the current remote
 					' folder and the local folder path is dropped.
 					ClientSftp.UploadFile(fs, Path.GetFileName(paths(Index)))
 					fs.Close()
+					End Using
 				Next
 				Return True
 			Catch ex As ConnectionException
@@ -516,13 +531,13 @@ Public Class FtpClient
 	''' <param name="files">string ftp absolute path</param>
 	''' <returns></returns>
 	Public Function DownloadFiles(pathToSave As String, ParamArray files() As String) As Boolean
-		' Each name serves both as the remote path and as the local name under pathToSave.
+		' Each name serves as the remote path, and its file name as the local name under pathToSave.
 		' FileMode.Create overwrites an existing local file.
 		If UseSFTP Then
 			Try
 				For Index As Integer = 0 To files.Length - 1
 					Dim file = files(Index)
-					Using fs = New FileStream(Path.Combine(pathToSave, file), FileMode.Create)
+					Using fs = New FileStream(Path.Combine(pathToSave, Path.GetFileName(file)), FileMode.Create)
 						ClientSftp.DownloadFile(file, fs)
 					End Using
 				Next
@@ -538,7 +553,7 @@ Public Class FtpClient
 			Try
 				For Index As Integer = 0 To files.Length - 1
 					Dim strFile As String = files(Index)
-					ClientFtp.DownloadFile(Path.Combine(pathToSave, strFile), strFile)
+					ClientFtp.DownloadFile(Path.Combine(pathToSave, Path.GetFileName(strFile)), strFile)
 				Next
 				Return True
 			Catch ex As ConnectionException
