@@ -16,11 +16,11 @@ Public Class c_cryption
         m_key = pKey
         m_iv = pIv
         ' can't set the key & iv if key & iv is change for every session of ecrypt / decrypt data
-        For index = 0 To m_key.Length - 1
-            key(index) = Convert.ToByte(m_key.Chars(index))
+        For index = 0 To Math.Min(m_key.Length, key.Length) - 1
+            key(index) = CByte(AscW(m_key.Chars(index)) And &HFF)
         Next
-        For index = 0 To m_iv.Length - 1
-            iv(index) = Convert.ToByte(m_iv.Chars(index))
+        For index = 0 To Math.Min(m_iv.Length, iv.Length) - 1
+            iv(index) = CByte(AscW(m_iv.Chars(index)) And &HFF)
         Next
     End Sub
 
@@ -62,9 +62,11 @@ Public Class c_cryption
         Dim aryBuf(pMaxLengthPasswd) As Long
 
         For lngI = 1 To Len(pStrPasswd)
-            aryBuf(lngI) = Asc(Mid(pStrPasswd, lngI, 1))
+            ' Characters past the buffer are folded back onto it, so none is dropped.
+            lngK = (lngI - 1) Mod pMaxLengthPasswd + 1
+            aryBuf(lngK) += Asc(Mid(pStrPasswd, lngI, 1))
             If lngI <= Len(pStrUser) Then
-                aryBuf(lngI) += Asc(Mid(pStrUser, lngI, 1))
+                aryBuf(lngK) += Asc(Mid(pStrUser, lngI, 1))
             End If
         Next lngI
 
