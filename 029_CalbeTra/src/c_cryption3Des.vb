@@ -30,10 +30,11 @@ Public NotInheritable Class c_cryption3Des
             Encoding.Unicode.GetBytes(plaintext)
 
         ' Create the stream.
-        Dim ms As New IO.MemoryStream
+        Using ms As New IO.MemoryStream
         ' Create the encoder to write to the stream.
-        Dim encStream As New CryptoStream(ms,
-            TripleDesProvider.CreateEncryptor(),
+        Using encryptor As ICryptoTransform = TripleDesProvider.CreateEncryptor()
+        Using encStream As New CryptoStream(ms,
+            encryptor,
             CryptoStreamMode.Write)
 
         ' Use the crypto stream to write the byte array to the stream.
@@ -42,6 +43,9 @@ Public NotInheritable Class c_cryption3Des
 
         ' Convert the encrypted stream to a printable string.
         Return Convert.ToBase64String(ms.ToArray)
+        End Using
+        End Using
+        End Using
     End Function
 
     Public Function DecryptData(
@@ -51,10 +55,11 @@ Public NotInheritable Class c_cryption3Des
         Dim encryptedBytes() As Byte = Convert.FromBase64String(encryptedtext)
 
         ' Create the stream.
-        Dim ms As New IO.MemoryStream
+        Using ms As New IO.MemoryStream
         ' Create the decoder to write to the stream.
-        Dim decStream As New CryptoStream(ms,
-            TripleDesProvider.CreateDecryptor(),
+        Using decryptor As ICryptoTransform = TripleDesProvider.CreateDecryptor()
+        Using decStream As New CryptoStream(ms,
+            decryptor,
             CryptoStreamMode.Write)
 
         ' Use the crypto stream to write the byte array to the stream.
@@ -63,6 +68,9 @@ Public NotInheritable Class c_cryption3Des
 
         ' Convert the plaintext stream to a string.
         Return Encoding.Unicode.GetString(ms.ToArray)
+        End Using
+        End Using
+        End Using
     End Function
 
 End Class
