@@ -119,7 +119,7 @@ Public Class c_eventLog
     'public for importing wie LogParser under windows
     Public Shared Function ExportEventLog(ByVal fileName As String, ByVal onlyTodaysErrors As Boolean) As Boolean
         Try
-            Dim myEventLog As New EventLog("Application")
+            Using myEventLog As New EventLog("Application")
 
             Try
                 File.Create(fileName).Close()
@@ -132,6 +132,7 @@ Public Class c_eventLog
                 data = myEventLog.Entries.Cast(Of EventLogEntry)().Where(Function(e) e.Source = m_EventLogSource).[Select](Function(e) e.TimeWritten & vbTab & e.Message & vbNewLine).ToArray()
             End If
             System.IO.File.WriteAllLines(fileName, data)
+            End Using
             Return True
         Catch
             Return False
