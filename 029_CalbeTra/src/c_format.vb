@@ -192,7 +192,7 @@ Public Class c_format
     End Function
     ''' <summary>
     ''' Rewrites the SET list of an UPDATE statement in place. Only an upper-case " SET " with a
-    ''' space on each side starts this. After that, each "=" begins a value, and the value is
+    ''' space on each side starts this. After that, each "=" outside a quoted value begins a value, and the value is
     ''' rebuilt as " = value". Example: a='O'Brien', b='' WHERE c=1 becomes a = 'O''Brien', b = NULL
     ''' followed by the WHERE part.
     ''' </summary>
@@ -202,6 +202,7 @@ Public Class c_format
 
         Dim t_intBrackets As Integer
         Dim t_boolToChar As Boolean
+        Dim t_boolQuoted As Boolean
 
         Dim t_boolInSet As Boolean = False
 
@@ -211,10 +212,10 @@ Public Class c_format
             End If
 
             If t_boolInSet = True Then
-                If Mid(p_strSQL, t_intCount, 1) = "=" Then
+                If Mid(p_strSQL, t_intCount, 1) = "=" And Not t_boolQuoted Then
                     t_boolToChar = True
                     t_strFieldValue = ""
-                Else
+                ElseIf Not t_boolQuoted Then
 
                     If Mid(p_strSQL, t_intCount, 1) = "(" Then
                         t_intBrackets += 1
@@ -228,11 +229,15 @@ Public Class c_format
 
             If t_boolToChar Then
                 t_strFieldValue = t_strFieldValue + Mid(p_strSQL, t_intCount, 1)
+                If Mid(t_strFieldValue, 2).Trim = "'" Then t_boolQuoted = True
 
                 ' A value ends at bracket depth zero when the rest of the text is empty or starts
-                ' with ",", "WHERE " or "FROM ". Past the end Mid returns "", so the last
+                ' with ",", "WHERE " or "FROM "; a value starting with a quote must also be at a
+                ' closing quote. Past the end Mid returns "", so the last
                 ' character always ends a pending value.
-                If t_intBrackets = 0 And (Mid(p_strSQL, t_intCount + 1).Trim = "" Or
+                If t_intBrackets = 0 And (Not t_boolQuoted Or Mid(p_strSQL, t_intCount + 1).Trim = "" Or
+                                          (Mid(p_strSQL, t_intCount, 1) = "'" And Len(Mid(t_strFieldValue, 2).Trim) > 1)) And
+                                         (Mid(p_strSQL, t_intCount + 1).Trim = "" Or
                                           Mid(Mid(p_strSQL, t_intCount + 1).Trim, 1, 1) = "," Or
                                           Mid(Mid(p_strSQL, t_intCount + 1).Trim.ToUpper, 1, 6) = "WHERE " Or
                                           Mid(Mid(p_strSQL, t_intCount + 1).Trim.ToUpper, 1, 5) = "FROM ") Then
@@ -279,6 +284,7 @@ Public Class c_format
                                   IIf(Mid(Mid(p_strSQL, t_intCount + 1).Trim, 1, 1) = ",", "", " ")
 
                     t_boolToChar = False
+                    t_boolQuoted = False
 
                     ' After WHERE or FROM the rest is copied verbatim, so "=" in the condition is
                     ' left alone.
@@ -320,7 +326,7 @@ Public Class c_format
         End If
 
         If IsNumeric(arrTime(0)) And IsNumeric(arrTime(1)) And IsNumeric(arrTime(2)) Then
-            If CDbl(arrTime(0)) <= 24 And CDbl(arrTime(1)) <= 60 And CDbl(arrTime(2)) <= 60 Then
+            If CDbl(arrTime(0)) < 24 And CDbl(arrTime(1)) < 60 And CDbl(arrTime(2)) < 60 Then
                 strReturn = String.Format("CONVERT(datetime, '{0}:{1}:{2}', 108)", Right("00" + arrTime(0), 2), Right("00" + arrTime(1), 2), Right("00" + arrTime(2), 2)
                                           )
             End If
@@ -397,7 +403,7 @@ Public Class c_format
             arrDate(2) = checkYearFormat(arrDate(2))
 
             If CDbl(arrDate(0)) <= 31 And CDbl(arrDate(1)) <= 12 And CDbl(arrDate(2)) <= Date.MaxValue.Year And
-           CDbl(arrTime(0)) <= 24 And CDbl(arrTime(1)) <= 60 And CDbl(arrTime(2)) <= 60 Then
+           CDbl(arrTime(0)) < 24 And CDbl(arrTime(1)) < 60 And CDbl(arrTime(2)) < 60 Then
                 strReturn = String.Format("CONVERT(datetime, '{0}.{1}.{2} {3}:{4}:{5}', 104)", Right("00" + arrDate(0), 2), Right("00" + arrDate(1), 2), Right("0000" + arrDate(2), 4), Right("00" + arrTime(0), 2), Right("00" + arrTime(1), 2), Right("00" + arrTime(2), 2)
                                           )
             End If
