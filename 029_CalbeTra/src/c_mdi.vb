@@ -67,7 +67,7 @@ Public Class c_mdi
                 If arrMDI.Item(i)(1) = "" Then
                     For j = Application.OpenForms.Count - 1 To 0 Step -1
                         If Application.OpenForms(j).Handle = arrMDI.Item(i)(0) Then
-                            arrMDI.Item(i)(0).dispose()
+                            Application.OpenForms(j).Dispose()
                         End If
                     Next
                     arrMDI.Item(i)(0) = Nothing
@@ -263,7 +263,7 @@ Public Class c_mdi
                 'remove all open protocols
                 For j As Integer = Application.OpenForms.Count - 1 To 0 Step -1
                     If Application.OpenForms(j).Handle = arrMDI.Item(i)(0) Then
-                        arrMDI.Item(i)(0).dispose()
+                        Application.OpenForms(j).Dispose()
                     End If
                 Next
                 arrMDI.Item(i)(0) = Nothing
@@ -284,6 +284,7 @@ Public Class c_mdi
                                 Else
                                     Application.OpenForms(z).Dispose()
                                     arrMDI.Remove(arrMDI.Item(i))
+                                    Exit For
                                 End If
                             End If
                         End If
