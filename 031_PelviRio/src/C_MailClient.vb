@@ -116,10 +116,11 @@ Public Class C_MailClient
                         Exit Function
                     End If
                     Dim listAllAttachemnts = New List(Of String)
+                    Dim originalMailData = _mailData
 
                     For i = 0 To listEmailSize.Count - 1
                         ' _mailData is replaced by each part, so CreateMailContent builds that
-                        ' part. After the loop, EmailData stays on the last part.
+                        ' part. When the send ends, EmailData is set back to the original mail.
                         _mailData = listEmailSize(i)
 
                         listAllAttachemnts.AddRange(_mailData.MailAttachment)
@@ -131,6 +132,7 @@ Public Class C_MailClient
                         End If
                         ' Parts already sent are not undone when a later part fails.
                         If sendOK = False Then
+                            _mailData = originalMailData
                             SendEmail = False
                             Exit Function
                         End If
@@ -141,6 +143,7 @@ Public Class C_MailClient
                     If sendOK Then
                         RaiseEvent OnEmailSended(_mailData, True, "")
                     End If
+                    _mailData = originalMailData
                     Return sendOK
                 End If
             End If
@@ -163,8 +166,8 @@ Public Class C_MailClient
             Return Result
         End If
 
-        ' The first mail always exists. If the first file alone reaches the limit, that mail goes
-        ' out with the body and no attachments.
+        ' The first mail always exists. A file that reaches the limit starts a new mail only when
+        ' the current one already holds a file.
         Dim basicMailIteem = pDataItem.CopyValues
         'Basic
         basicMailIteem.MailAttachment = New List(Of String)
@@ -191,7 +194,7 @@ Public Class C_MailClient
             ElseIf curSumBytes + fileSizeK >= limitBytes Then
                 newMailItem = True
             End If
-            If newMailItem Then
+            If newMailItem AndAlso Result(Result.Count - 1).MailAttachment.Count > 0 Then
                 Dim basicMailIteem2 = pDataItem.CopyValues
                 'Basic
                 basicMailIteem2.MailAttachment = New List(Of String)
@@ -341,19 +344,15 @@ Public Class C_MailClient
             pMsg.BodyEncoding = Encoding.UTF8
 
             SmtpClient.Send(pMsg)
-
+            CleaErrors()
 
             ' The .eml copy is written only after the server has accepted the mail.
             If _mailData.MailEmlFilePath <> "" Then
                 SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
             End If
 
-            pMsg.Dispose()
-            SmtpClient.Dispose()
-
             Send_Client_Net = True
 
-            CleaErrors()
         Catch err As SmtpException
 
             AddErrorMsg("Net.Smtp Fehler: " & vbCrLf & vbCrLf & err.ToString)
@@ -364,6 +363,11 @@ Public Class C_MailClient
             AddErrorMsg("Net. Fehler: " & vbCrLf & vbCrLf & err.ToString)
             RaiseEvent OnEmailSended(_mailData, False, err.Message)
             Exit Function
+        Finally
+            ' The prepared body view belongs to the mail data and is reused by later messages.
+            If _mailData.IsBodyView Then pMsg.AlternateViews.Remove(_mailData.MailBodyView)
+            pMsg.Dispose()
+            SmtpClient.Dispose()
         End Try
     End Function
 
@@ -509,12 +513,12 @@ Public Class C_MailClient
             End Try
             Try
                 Smtp.Send(source)
+                CleaErrors()
                 If _mailData.MailEmlFilePath <> "" Then
                     SaveMsgFile(pMsg, _mailData.MailEmlFilePath, False)
                 End If
                 ' Disconnect(True) sends QUIT before closing.
                 Smtp.Disconnect(True)
-                CleaErrors()
 
 
                 Result = True
