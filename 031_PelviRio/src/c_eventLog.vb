@@ -223,7 +223,7 @@ Public Class c_eventLog
   Public Shared Function ExportEventLog(ByVal pFileName As String, ByVal pOnlyTodaysErrors As Boolean) As Boolean
     Try
 
-      Dim appLog As New System.Diagnostics.EventLog("Application")
+      Using appLog As New System.Diagnostics.EventLog("Application")
 
       ' A failure to create the file is ignored; WriteAllLines below creates or overwrites the
       ' file anyway.
@@ -248,6 +248,7 @@ Public Class c_eventLog
       ' followed by an empty line. Any exception here or in the query returns False.
       System.IO.File.WriteAllLines(pFileName, eventLogTexte)
       Return True
+      End Using
     Catch
       Return False
     End Try
