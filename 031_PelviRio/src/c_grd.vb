@@ -37,10 +37,10 @@ Public Class DateWeekFormatter
                     Dim cal As Calendar = fi.Calendar
                     Dim wFrom As DateTime = c_format.GetFirstDayOfWeek(wDat)
                     Dim wTo As DateTime = c_format.GetLastDayOfWorkingWeek(wDat)
-                    ' The year is the date's calendar year, not adjusted to the year the week
-                    ' number belongs to.
-                    Return String.Format("{0} AW {1} - ({2} - {3})", wDat.Year,
-                                         cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek), wFrom.ToString("dd.MM"), wTo.ToString("dd.MM"))
+                    ' Early January days in the previous year's last week are labelled with that year.
+                    Dim wWeek As Integer = cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek)
+                    Return String.Format("{0} AW {1} - ({2} - {3})", If(wDat.Month = 1 AndAlso wWeek > 50, wDat.Year - 1, wDat.Year),
+                                         wWeek, wFrom.ToString("dd.MM"), wTo.ToString("dd.MM"))
                 Else
                     Return pArg.ToString
                 End If
@@ -51,8 +51,9 @@ Public Class DateWeekFormatter
                     Dim cal As Calendar = fi.Calendar
                     Dim wFrom As DateTime = c_format.GetFirstDayOfWeek(wDat)
                     Dim wTo As DateTime = c_format.GetLastDayOfWeek(wDat)
-                    Return String.Format("{0} KW {1} - ({2} - {3})", wDat.Year,
-                                         cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek), wFrom.ToString("dd.MM"), wTo.ToString("dd.MM"))
+                    Dim wWeek As Integer = cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek)
+                    Return String.Format("{0} KW {1} - ({2} - {3})", If(wDat.Month = 1 AndAlso wWeek > 50, wDat.Year - 1, wDat.Year),
+                                         wWeek, wFrom.ToString("dd.MM"), wTo.ToString("dd.MM"))
                 Else
                     Return pArg.ToString
                 End If
@@ -64,13 +65,17 @@ Public Class DateWeekFormatter
                     Dim cal As Calendar = fi.Calendar
                     Dim wFrom As DateTime = c_format.GetFirstDayOfWeek(wDat)
                     Dim wTo As DateTime = c_format.GetLastDayOfWeek(wDat)
-                    Return String.Format("{0} KW {1}", wDat.ToString("yy"),
-                                         cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek))
+                    Dim wWeek As Integer = cal.GetWeekOfYear(wDat, fi.CalendarWeekRule, fi.FirstDayOfWeek)
+                    Return String.Format("{0} KW {1}", If(wDat.Month = 1 AndAlso wWeek > 50, wDat.AddYears(-1), wDat).ToString("yy"),
+                                         wWeek)
                 Else
                     Return pArg.ToString
                 End If
 
             Case Else
+                If TypeOf pArg Is IFormattable Then
+                    Return DirectCast(pArg, IFormattable).ToString(pFormatString, CultureInfo.CurrentCulture)
+                End If
                 Return pArg.ToString
         End Select
     End Function
