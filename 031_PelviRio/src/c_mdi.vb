@@ -193,7 +193,7 @@ Public Class c_mdi
                 If arrMDI(n)(1) = "" Then
                     For k As Integer = Application.OpenForms.Count - 1 To 0 Step -1
                         If Application.OpenForms(k).Handle = arrMDI(n)(0) Then
-                            arrMDI(n)(0).dispose()
+                            Application.OpenForms(k).Dispose()
                         End If
                     Next
                     arrMDI(n)(0) = Nothing
@@ -286,7 +286,7 @@ Public Class c_mdi
             If arrMDI(n)(1) = "" Then
                 For k As Integer = Application.OpenForms.Count - 1 To 0 Step -1
                     If Application.OpenForms(k).Handle = arrMDI(n)(0) Then
-                        arrMDI(n)(0).dispose()
+                        Application.OpenForms(k).Dispose()
                     End If
                 Next
                 arrMDI(n)(0) = Nothing
@@ -310,6 +310,7 @@ Public Class c_mdi
                                         ' Falls nicht mehr sichtbar: MDI-Eintrag löschen und erneut instanziieren
                                         Application.OpenForms(k).dispose()
                                         arrMDI.Remove(arrMDI(n))
+                                        Exit For
                                     End If
                                 End If
                             End If
