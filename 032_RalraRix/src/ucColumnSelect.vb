@@ -391,7 +391,9 @@ Public Class ucColumnSelect
             gcInfo.Visible = False
             gcFields.Dock = DockStyle.Fill
         Else
-            lcInfo.Width = Graphics.FromHwnd(lcInfo.Handle).MeasureString(lcInfo.Text, lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize.Width
+            Using g As Graphics = Graphics.FromHwnd(lcInfo.Handle)
+                lcInfo.Width = g.MeasureString(lcInfo.Text, lcInfo.Font, Me.ParentForm.Width - 10, StringFormat.GenericDefault).ToSize.Width
+            End Using
             lcInfo.Appearance.Image = System.Drawing.SystemIcons.Information.ToBitmap
         End If
 
@@ -677,6 +679,7 @@ Public Class ucColumnSelect
 
         ' Find the node underneath the mouse.
         DragBound = DirectCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
+        If DragBound Is Nothing Then Exit Sub
         RefNode = CType(targetList.CalcHitInfo(screenoint).Node, TreeListNode)
         DragIndex = targetList.GetNodeIndex(RefNode)
         ' Cleared so the copy is appended at the top level, not as a child of the node under the
@@ -700,8 +703,10 @@ Public Class ucColumnSelect
                 ' deleted. Example: with A,B,C,D, dragging A onto C gives DragIndex 2. Appending
                 ' the copy gives A,B,C,D,A', index 3 gives A,B,C,A',D, and deleting A leaves
                 ' B,C,A',D.
-                DragIndex += 1
-                targetList.SetNodeIndex(targetList.FocusedNode, DragIndex)
+                If DragIndex >= 0 Then
+                    DragIndex += 1
+                    targetList.SetNodeIndex(targetList.FocusedNode, DragIndex)
+                End If
                 targetList.DeleteNode(DragBound)
         End Select
         ' The move is already done by copy and delete, so no further drop effect is reported.
@@ -728,7 +733,7 @@ Public Class ucColumnSelect
 
         ' Dropping chosen nodes on the control outside the trees deletes them without selecting
         ' them in tlFields.
-        If DragBound.TreeList.Name = tlChoosenFields.Name Then
+        If DragBound IsNot Nothing AndAlso DragBound.TreeList.Name = tlChoosenFields.Name Then
             'Löscht alle Nodes aus tlChoosenFields, die selektiert sind, wenn der Dragboubd tlChoosenFields ist.
             For i As Integer = tlChoosenFields.Selection.Count - 1 To 0 Step -1
                 ' Deletes from the end so removing a node does not shift the entries still to be
@@ -1078,6 +1083,10 @@ Public Class ucColumnSelect
         Dim DragBound As DevExpress.XtraTreeList.Nodes.TreeListNode = DirectCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
 
         ' Only drags coming from tlChoosenFields are accepted over tlFields.
+        If DragBound Is Nothing Then
+            e.Effect = DragDropEffects.None
+            Exit Sub
+        End If
         Select Case DragBound.TreeList.Name
             Case tlChoosenFields.Name
                 e.Effect = DragDropEffects.Copy
