@@ -351,9 +351,8 @@ Public Class ucEmail
         If Not sbMailAuswahlOK.Tag Is Nothing Then
             Dim pTbControl As TEPopUp.TextEditPopUp
             pTbControl = DirectCast(sbMailAuswahlOK.Tag, TEPopUp.TextEditPopUp)
-            ' Checked addresses are appended, possibly again, and unchecked ones are removed with
-            ' Replace. Replace matches substrings, so the unchecked text is cut wherever it
-            ' occurs.
+            ' Checked addresses are appended, possibly again, and unchecked ones are removed as
+            ' whole entries. Other addresses that contain the unchecked text stay untouched.
             Dim crText As String = pTbControl.Text
             For i = 0 To checkMailList.Items.Count - 1
 
@@ -361,11 +360,12 @@ Public Class ucEmail
                     crText = crText + ";" + CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString
 
                 Else
-                    crText = Replace(crText, CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString, "")
+                    Dim sUnchecked As String = CType(checkMailList.Items(i), DevExpress.XtraEditors.Controls.ListBoxItem).Value.ToString
+                    crText = String.Join(";", Split(MidetorCommGl.C_MailChecking.ValidEmailAddress(crText, ""), ";").Where(Function(s) s <> sUnchecked))
                 End If
             Next
 
-            ' The joined string can hold empty entries from the Replace calls. ValidEmailAddress
+            ' The joined string can hold empty entries from the appends. ValidEmailAddress
             ' rebuilds it before it is written back.
             pTbControl.Text = MidetorCommGl.C_MailChecking.ValidEmailAddress(crText, "")
             pTbControl.SelectionStart = pTbControl.Text.Length
