@@ -413,7 +413,7 @@ Public Class ucPDF
 
             If dp.Document.FileAttachments.ElementAtOrDefault(i).Size = pAttachment.Size Then
                 If dp.Document.FileAttachments.ElementAtOrDefault(i).FileName = pAttachment.FileName Then
-                    Dim sFilePath As String = System.IO.Path.GetTempFileName()
+                    Dim sFilePath As String = System.IO.Path.GetTempPath()
                     Dim sTempDir As String = System.IO.Path.GetDirectoryName(sFilePath)
                     Dim sFileName As String =
                             System.IO.Path.Combine(sTempDir,
@@ -471,6 +471,7 @@ Public Class ucPDF
             Dim Processor As New PdfDocumentProcessor()
 
             AddHandler Processor.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
+            RemoveHandler PdfViewer.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
             AddHandler PdfViewer.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
 
             ' A failed load with a stored password shows the error, clears the password and tries
@@ -518,7 +519,10 @@ Public Class ucPDF
         ''' file content.
         ''' </summary>
         Public Sub Save(pOptions As PdfSaveOptions)
-            OpenDP()
+            If OpenDP() Is Nothing Then
+                PdfViewer.LoadDocument(PdfName)
+                Exit Sub
+            End If
 
             documentPocessor.SaveDocument(PdfName, pOptions)
             Close_DP()
