@@ -30,14 +30,19 @@ Public Class ucPDF_Signature
          ' With no image set, a white 250 x 90 bitmap with the subject text stands in.
          If pic Is Nothing Then
             Dim rectangle As Rectangle = New Rectangle(0, 0, pSig_Width, pSig_Height)
-            pic = New Bitmap(rectangle.Width, rectangle.Height, CreateGraphics())
+            Using controlGraphics As Drawing.Graphics = CreateGraphics()
+               pic = New Bitmap(rectangle.Width, rectangle.Height, controlGraphics)
+            End Using
             Dim g As Drawing.Graphics = Drawing.Graphics.FromImage(pic)
             g.FillRectangle(Brushes.White, rectangle)
             Dim sf = New StringFormat()
             sf.Alignment = StringAlignment.Center
             sf.LineAlignment = StringAlignment.Center
 
-            g.DrawString("Signed by " & cert.Subject, New Font("Buxton Sketch", 12, FontStyle.Bold), Brushes.IndianRed, rectangle, sf)
+            Using signFont As Font = New Font("Buxton Sketch", 12, FontStyle.Bold)
+               g.DrawString("Signed by " & cert.Subject, signFont, Brushes.IndianRed, rectangle, sf)
+            End Using
+            g.Dispose()
          End If
 
          Using memoryStream As MemoryStream = New MemoryStream()
@@ -60,13 +65,17 @@ Public Class ucPDF_Signature
 
    Private Function SelectCertificates() As X509Certificate2Collection
       Dim store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
-      store.Open(OpenFlags.OpenExistingOnly)
-      Dim certificates = store.Certificates
-      ' Each Find narrows the result of the one before. Passing True also drops certificates that
-      ' fail validation, so the list can come back empty.
-      certificates = certificates.Find(X509FindType.FindByTimeValid, Date.Now, True)
-      certificates = certificates.Find(X509FindType.FindByKeyUsage, X509KeyUsageFlags.DigitalSignature, True)
-      Return certificates
+      Try
+         store.Open(OpenFlags.OpenExistingOnly)
+         Dim certificates = store.Certificates
+         ' Each Find narrows the result of the one before. Passing True also drops certificates that
+         ' fail validation, so the list can come back empty.
+         certificates = certificates.Find(X509FindType.FindByTimeValid, Date.Now, True)
+         certificates = certificates.Find(X509FindType.FindByKeyUsage, X509KeyUsageFlags.DigitalSignature, True)
+         Return certificates
+      Finally
+         store.Close()
+      End Try
    End Function
 
    Private Class CertItem
@@ -95,7 +104,7 @@ Public Class ucPDF_Signature
          openCertificateDialog.RestoreDirectory = True
          If openCertificateDialog.ShowDialog() <> DialogResult.OK Then Return
          ' A .cer or .crt file loads without a private key. A password-protected .pfx throws here
-         ' and lands in the password prompt, as does any other load failure.
+         ' and lands in the password prompt; any other load failure is reported as it is.
          Try
             Dim certificate = New X509Certificate2(openCertificateDialog.FileName)
             If certificate.HasPrivateKey Then
@@ -103,7 +112,16 @@ Public Class ucPDF_Signature
             Else
                XtraMessageBox.Show("The certificate must contain a private key.", "Invalid certificate", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-         Catch
+         Catch loadError As Exception
+            Dim isPfx As Boolean = False
+            Try
+               isPfx = X509Certificate2.GetCertContentType(openCertificateDialog.FileName) = X509ContentType.Pfx
+            Catch
+            End Try
+            If Not isPfx Then
+               XtraMessageBox.Show(loadError.Message, "Invalid certificate", MessageBoxButtons.OK, MessageBoxIcon.Error)
+               Return
+            End If
             Try
                Dim f As F_PDF_Signature_Password = New F_PDF_Signature_Password(openCertificateDialog.FileName)
                If f.ShowDialog() = DialogResult.OK Then
