@@ -4,7 +4,7 @@ Public Class GridDateGALBEVIK
     Public Property Datum() As Date
         Get
             ' Returns only the date, with no time of day.
-            Return CDate(Format(MonthCalendar1.SelectionStart, "dd.MM.yyyy"))
+            Return MonthCalendar1.SelectionStart.Date
         End Get
         Set(ByVal value As Date)
             MonthCalendar1.SelectionStart = value
@@ -17,9 +17,9 @@ Public Class GridDateGALBEVIK
     End Sub
 
     Private Sub MonthCalendar1_DateSelected(sender As Object, e As DateRangeEventArgs) Handles MonthCalendar1.DateSelected
-        ' A second selection of the same day confirms only when the current clock second equals
+        ' A second selection of the same day confirms only when it comes within one second of
         ' the stored one.
-        If lastdate.Equals(e.Start) And lasttime.Second = Now.Second Then
+        If lastdate.Equals(e.Start) AndAlso (Now - lasttime).TotalSeconds < 1 Then
             bOK.PerformClick()
         Else
             lastdate = e.Start
