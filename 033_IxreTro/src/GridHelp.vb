@@ -193,11 +193,15 @@ Public Class GridHelp
         ValueZoom = CInt(IIf(pValueZoom = 0, 100, pValueZoom))
         gvHelp.Columns.Clear()
         gcHelp.DataSource = dataSource
+        gcHelp.ForceInitialize()
         If ValueZoom <> 100 Then
             ' The form font scales linearly with zoom, so 120 % gives 8.25 * 1.2 = 9.9. The row
             ' font uses a 4.5 factor, so 120 % gives 8.25 * 1.9 = 15.675.
-            Font = New Font(Font.Name, CSng(8.25 * (1 + (ValueZoom - 100) / 100)))
-            gvHelp.Appearance.Row.Font = New Font(gvHelp.Appearance.Row.Font.Name, CSng(8.25 * (1 + 4.5 * (ValueZoom - 100) / 100)))
+            Dim formFontSize As Single = CSng(8.25 * (1 + (ValueZoom - 100) / 100))
+            If formFontSize > 0 Then Font = New Font(Font.Name, formFontSize)
+            Dim rowFontSize As Single = CSng(8.25 * (1 + 4.5 * (ValueZoom - 100) / 100))
+            If rowFontSize <= 0 Then rowFontSize = Font.Size
+            gvHelp.Appearance.Row.Font = New Font(gvHelp.Appearance.Row.Font.Name, rowFontSize)
             gvHelp.Appearance.HeaderPanel.Font = gvHelp.Appearance.Row.Font
             bOK.Font = Font
             bCancel.Font = Font
@@ -304,6 +308,7 @@ Public Class GridHelp
                 End If
             Next
         Else
+            _ValuePressOk = False
             _ValueID = ""
             _Value = ""
             _ValueLong = ""
@@ -337,6 +342,7 @@ Public Class GridHelp
         Dim sarr() As String = Split(_ValueID, ",")
         Dim bfound As Boolean = False
         Dim bFirstFound As Boolean = False
+        Dim foundIndex As Integer
         For j As Integer = 0 To UBound(sarr)
             index = gvHelp.LocateByDisplayText(0, gvHelp.Columns(0), sarr(j))
             If index <> Integer.MinValue Then
@@ -351,12 +357,13 @@ Public Class GridHelp
                     Next
                 End If
                 gvHelp.SelectRow(index)
+                foundIndex = index
                 bfound = True
             End If
         Next
         If bfound Then
-            gvHelp.FocusedRowHandle = index
-            gvHelp.MakeRowVisible(index, False)
+            gvHelp.FocusedRowHandle = foundIndex
+            gvHelp.MakeRowVisible(foundIndex, False)
         End If
         gvHelp.OptionsSelection.EnableAppearanceFocusedCell = False
         gvHelp.Focus()
@@ -378,10 +385,10 @@ Public Class GridHelp
     ''' <param name="sender">The source of the event</param>
     ''' <param name="e">An EventArgs that contains no event data</param>
     Private Sub GridHelp_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        ' On hide the current layout is stored so the caller can keep it. On show a stored layout
-        ' is applied.
+        ' On hide the current layout is stored so the caller can keep it, unless a reset was
+        ' chosen. On show a stored layout is applied.
         If Not Visible Then
-            _ValueModel = Model()
+            If _ValueModel <> "DELETE" Then _ValueModel = Model()
             Exit Sub
         End If
         If _ValueModel <> "" Then
