@@ -299,8 +299,8 @@ Public Class GridHelpGALBEVIK
             Next
         End If
         ' Markieren Sie den ersten gefundenen Eintrag, falls noch Einträge vorhanden sind
-        If ListView1.Items.Count > 0 Then
-            ' After each key press the selection is reduced to the first remaining row.
+        If ListView1.Items.Count > 0 And Not lFind.Text = "" Then
+            ' After each filtering key press the first remaining row is selected.
             ListView1.Items(0).Selected = True
             ListView1.Items(0).EnsureVisible()
             ListView1.Select()
@@ -384,9 +384,9 @@ Public Class GridHelpGALBEVIK
                 defaulPositionSize()
             End If
         Else ' Unload
-            ' On hide, the current layout is stored, and ValueModel returns this string after
-            ' ShowDialog.
-            ModelValue = Model()
+            ' On hide, the current layout is stored unless a reset was chosen, and ValueModel
+            ' returns this string after ShowDialog.
+            If Not ModelValue = "DELETE" Then ModelValue = Model()
         End If
     End Sub
     Private Sub defaulPositionSize()
