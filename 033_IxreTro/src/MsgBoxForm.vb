@@ -125,11 +125,13 @@ Public Class MsgBoxForm
     End Function
 
     Private Sub MsgBoxForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Closing without a button click returns 7 for Sicher and 1 for every other type,
-        ' including SicherAbrech.
+        ' Closing without a button click returns 7 for Sicher, 2 for SicherAbrech and 1 for
+        ' every other type.
         If retAction = 0 Then
             If Typ = MsgBoxTyp.Sicher Then
                 retAction = 7
+            ElseIf Typ = MsgBoxTyp.SicherAbrech Then
+                retAction = 2
             Else
                 retAction = 1
             End If
