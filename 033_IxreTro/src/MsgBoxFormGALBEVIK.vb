@@ -38,9 +38,8 @@ Public Class MsgBoxFormGALBEVIK
         If Strings.Left(Strings.Right(BinValue, 3), 1) Then
             Typ = MsgBoxTyp.Sicher
             picInfomation.Image = SystemIcons.Exclamation.ToBitmap
-            btnActive = IIf(Strings.Left(Strings.Right(BinValue, 9), 1) = "1", 1, 2)
+            If btnActive = 0 Then btnActive = IIf(Strings.Left(Strings.Right(BinValue, 9), 1) = "1", 1, 2)
 
-            btnActive = 1
             btn1.Text = "Nein"
             btn2.Visible = True
             btn2.Text = "Ja"
@@ -76,6 +75,7 @@ Public Class MsgBoxFormGALBEVIK
             Me.Width = CInt(1.2 * Me.Width)
         End If
         Me.ShowDialog()
+        btnActive = 0
 
         Return retAction
     End Function
