@@ -130,7 +130,8 @@ Option Explicit On
          Return _ValueZoom
       End Get
       Set(ByVal Value As Integer)
-         _ValueZoom = CInt(IIf(Value <= 0, 100, Value))
+         ' A zoom of 60 or less, where the scaled height is no longer positive, falls back to 100.
+         _ValueZoom = CInt(IIf(Value <= 60, 100, Value))
          SetSizeValue()
       End Set
    End Property
@@ -338,7 +339,7 @@ Option Explicit On
       ucControls.SetRequiredFontStyle(lbHeader, False)
     End If
     If _ValueZoom = 100 Then
-      Me.cbValue.Properties.CheckStyle = Not 1
+      Me.cbValue.Properties.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Standard
       Me.cbValue.Properties.PictureChecked = Nothing
       Me.cbValue.Properties.PictureChecked = Nothing
       Me.cbValue.Width = CInt(16 + (IIf(_ValueAlignRight, 2, 2)))
@@ -376,6 +377,8 @@ Option Explicit On
     ' The picture is drawn 4 pixels smaller than the bitmap, leaving a blank strip at the right
     ' and bottom. A 30x30 bitmap gets a 26x26 picture.
     Graphic.DrawImage(iImage, 0, 0, oImage.Width - 4, oImage.Height - 4)
+    Graphic.Dispose()
+    iImage.Dispose()
     ResizeImage = oImage
   End Function
 
