@@ -36,6 +36,8 @@ Public Class ucDate
     Private font_Bold As Drawing.Font
     Private font_Bold_underline As Drawing.Font
     Private font_Underline As Drawing.Font
+    Private font_Value As Drawing.Font
+    Private font_Dropdown As Drawing.Font
 
     Public Sub ShowFormToolTip(ByVal pFTT As FormToolTip)
         _FormToolTip = pFTT
@@ -99,7 +101,8 @@ Public Class ucDate
             Return _ValueZoom
         End Get
         Set(ByVal value As Integer)
-            _ValueZoom = IIf(value <= 0, 100, value)
+            ' A zoom of 60 or less, where the scaled heights are no longer positive, falls back to 100.
+            _ValueZoom = IIf(value <= 60, 100, value)
             SetSizeValue()
         End Set
     End Property
@@ -595,14 +598,20 @@ Public Class ucDate
         End If
 
         '... Font
-        Me.txtValueLong.Font = New Drawing.Font(txtValue.Font.Name, 10.725 * (1 + (_ValueZoom - 100) / 100))
-        Me.lbHeader.Font = New Drawing.Font(txtValue.Font.Name, 8.25 * (1 + ((1.3) * (_ValueZoom - 100) / 100)))
+        Dim fontLong As New Drawing.Font(txtValue.Font.Name, 10.725 * (1 + (_ValueZoom - 100) / 100))
+        Me.txtValueLong.Font = fontLong
+        Dim fontHeader As New Drawing.Font(txtValue.Font.Name, 8.25 * (1 + ((1.3) * (_ValueZoom - 100) / 100)))
+        Me.lbHeader.Font = fontHeader
         ' At zoom 100 the calendar font stays 8.25; any other zoom triples it, e.g. zoom 120 gives
         ' 8.25 × 1.2 × 3 = 29.7.
         Dim fontDropdown As New Drawing.Font(txtValue.Font.Name, (8.25 * _ValueZoom / 100) * IIf(_ValueZoom = 100, 1, 3))
+        Dim fontOldValue As Drawing.Font = font_Value
+        Dim fontOldDropdown As Drawing.Font = font_Dropdown
+        font_Dropdown = fontDropdown
 
         ' Editor font grows by 1.7 per zoom step: zoom 140 gives 8.25 × 1.68 = 13.86.
-        Me.txtValue.Properties.Appearance.Font = New Drawing.Font(txtValue.Font.Name, 8.25 * (1 + ((1.7) * (_ValueZoom - 100) / 100)))
+        font_Value = New Drawing.Font(txtValue.Font.Name, 8.25 * (1 + ((1.7) * (_ValueZoom - 100) / 100)))
+        Me.txtValue.Properties.Appearance.Font = font_Value
         Me.txtValue.Properties.AppearanceDisabled.Font = Me.txtValue.Properties.Appearance.Font
         Me.txtValue.Properties.AppearanceDropDown.Font = fontDropdown
         Me.txtValue.Properties.AppearanceDropDownHeader.Font = fontDropdown
@@ -631,6 +640,10 @@ Public Class ucDate
             font_Underline = New System.Drawing.Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, Drawing.FontStyle.Underline)
         End If
         SetFontValue()
+        fontLong.Dispose()
+        fontHeader.Dispose()
+        If fontOldValue IsNot Nothing Then fontOldValue.Dispose()
+        If fontOldDropdown IsNot Nothing Then fontOldDropdown.Dispose()
     End Sub
 
     ''' <summary>
@@ -673,10 +686,10 @@ Public Class ucDate
             Return True
         Else
             If RaiseTabEvent Then
-                ProcessTabKey = MyBase.ProcessTabKey(pForward)
                 ' Validating reads this flag to move focus to the save button; Enter and GotFocus
                 ' clear it.
                 _bolPressTab = True
+                ProcessTabKey = MyBase.ProcessTabKey(pForward)
             Else
                 _bolPressTab = False
                 Return True
