@@ -307,10 +307,12 @@ Public Class ucDateGALBEVIK
                     RaiseEvent ValuePressEnter()
                 End If
             Case 17  'Strg
-                If Not IsReadOnlyMode() Then PressCtrl()
+                bolPressCtrl = False
 
             Case 46 'entf
                 If IsReadOnlyMode() Then e.Handled = True
+            Case 45 'Einfg
+                If e.Shift AndAlso IsReadOnlyMode() Then e.Handled = True
 
         End Select
 
@@ -398,7 +400,7 @@ Public Class ucDateGALBEVIK
         ' opens the calendar at today.
         ReDim Preserve d(2)
         Try
-            GridDateGALBEVIK.Datum = DateSerial(CInt(d(2)), CInt(d(1)), CInt(d(0)))
+            GridDateGALBEVIK.Datum = DateSerial(Integer.Parse(d(2)), CInt(d(1)), CInt(d(0)))
         Catch ex As Exception
             GridDateGALBEVIK.Datum = Today
         End Try
