@@ -362,8 +362,8 @@ Public Class ucHelp
             Return Me._ValueZoom
         End Get
         Set(ByVal value As Integer)
-            ' A zoom of zero or less falls back to 100.
-            Me._ValueZoom = IIf(value <= 0, 100, value)
+            ' A zoom of 60 or less, where the scaled heights are no longer positive, falls back to 100.
+            Me._ValueZoom = IIf(value <= 60, 100, value)
             SetSizeValue()
         End Set
     End Property
@@ -799,7 +799,7 @@ Public Class ucHelp
         ' the locations of the containers.
         e.Cancel = True
         Dim Pt As New System.Drawing.Point
-        Pt = MyBase.Location
+        Pt = System.Drawing.Point.Empty
         Dim Ctl As Object
         Ctl = Me
         'Cancel entfernt den Benutzer aus diesem Steuerelement zurück.
@@ -831,6 +831,7 @@ Public Class ucHelp
         ' Snapshot before any lookup: the ID from Tag, the editor's previous EditValue rather than
         ' the current text, and the long text. Every rollback below uses it.
         Dim vEvtArg As New ValueEventArgs(Me.ValueID, CStr(Me.txtValue.OldEditValue), Me.txtValueLong.Text)
+        Dim oldValueID As String = vEvtArg.oldValueID
 
         Select Case pAction
             ' ValueID is set by the caller beforehand. Exactly one matching row fills text and
@@ -842,7 +843,8 @@ Public Class ucHelp
                 Dim dttable As DataTable = Me.Checkdt()
                 Dim goodRows() As DataRow                              ' Valid ergibt Datarow-Objekt
                 If dttable.Rows.Count > 0 And Me.ValueID <> "" Then
-                    goodRows = dttable.Select(String.Format("{0} = {1}", dttable.Columns(0).ColumnName, Me.ValueID))
+                    goodRows = dttable.Select(String.Format("{0} = {1}", dttable.Columns(0).ColumnName,
+                                                            IIf(dttable.Columns(0).DataType.Name = "String", "'" & Me.ValueID.Replace("'", "''") & "'", Me.ValueID)))
                     If goodRows.Count = 1 Then
                         Me.Value = goodRows(0)(1).ToString
                         If dttable.Columns.Count > 2 Then
@@ -914,14 +916,17 @@ Public Class ucHelp
                     Dim dttable As DataTable = Me.Checkdt()
                     Dim goodRows() As DataRow
                     If dttable.Rows.Count > 0 Then
-                        goodRows = dttable.Select(String.Format("{0} = {1}", dttable.Columns(0).ColumnName, Me.ValueID))
-                        Me.Value = goodRows(0)(1).ToString
-                        If Me._ValueLongVisible And dttable.Columns.Count > 2 Then
-                            Me.ValueLong = goodRows(0)(2).ToString
-                        Else
-                            Me.ValueLong = ""
+                        goodRows = dttable.Select(String.Format("{0} = {1}", dttable.Columns(0).ColumnName,
+                                                                IIf(dttable.Columns(0).DataType.Name = "String", "'" & Me.ValueID.Replace("'", "''") & "'", Me.ValueID)))
+                        If goodRows.Length > 0 Then
+                            Me.Value = goodRows(0)(1).ToString
+                            If Me._ValueLongVisible And dttable.Columns.Count > 2 Then
+                                Me.ValueLong = goodRows(0)(2).ToString
+                            Else
+                                Me.ValueLong = ""
+                            End If
+                            Found = True
                         End If
-                        Found = True
                     End If
                     dttable = Nothing
                 End If
@@ -1070,7 +1075,7 @@ Public Class ucHelp
             ' A ValueChanging handler that sets Cancel rolls ID, text and long text back to the
             ' snapshot taken before the lookup; Valid still returns True.
             If vEvtArg.Cancel Then
-                Me.ValueID = vEvtArg.oldValueID
+                Me.ValueID = oldValueID
                 Me.Value = vEvtArg.oldValue
                 Me.ValueLong = vEvtArg.oldValueLong
             Else
@@ -1082,7 +1087,7 @@ Public Class ucHelp
                 ' the old ID and long text back.
                 Found = Not Me._ValueCancel
                 If Not Found Then
-                    Me.ValueID = vEvtArg.oldValueID
+                    Me.ValueID = oldValueID
                     Me.ValueLong = vEvtArg.oldValueLong
                 End If
             End If
