@@ -492,6 +492,7 @@ Public Class ucHelpGALBEVIK
                 _ValueKeyPress = True
             End If
         End If
+        If e.KeyCode = Keys.Insert AndAlso e.Shift AndAlso IsReadOnlyMode() Then e.Handled = True
         ' Every key press resets the flag, so releasing Ctrl on its own opens the grid, while Ctrl
         ' plus a copy, cut or paste key does not.
         bolPressCtrl = False
@@ -561,9 +562,9 @@ Public Class ucHelpGALBEVIK
                 Else
                     Dim dtColItem As DataTable = DtCheck()
                     If dtColItem.Rows.Count > 0 Then
-                        ' ValueID is inserted without quotes, so it must be a literal that the
-                        ' DataTable expression syntax accepts, such as a number.
-                        Dim row() As DataRow = dtColItem.Select(dtColItem.Columns(0).ColumnName & " = " & ValueID)
+                        ' ValueID is inserted as a quoted literal, which the DataTable expression
+                        ' converts to the column type.
+                        Dim row() As DataRow = dtColItem.Select(dtColItem.Columns(0).ColumnName & " = '" & ValueID.Replace("'", "''") & "'")
                         If row.Length > 0 Then
                             Value = row(0)(1).ToString
                             If _ValueLongVisible = True And dtColItem.Columns.Count > 2 Then
@@ -590,7 +591,7 @@ Public Class ucHelpGALBEVIK
                             ' grid pick of a later duplicate short text, which the search below
                             ' would resolve to the first match.
                             If _ValueKeyPress = False And ValueID <> "" Then
-                                Dim row() As DataRow = dtColItem.Select(dtColItem.Columns(0).ColumnName & " = " & ValueID)
+                                Dim row() As DataRow = dtColItem.Select(dtColItem.Columns(0).ColumnName & " = '" & ValueID.Replace("'", "''") & "'")
                                 bolOK = row.Length <> 0 AndAlso row(0)(1).ToString = txtValue.Text 'Bereits ausgewählt 
                             End If
                         End If
