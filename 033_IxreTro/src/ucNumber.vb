@@ -181,8 +181,9 @@ Partial Public Class ucNumber
             Return _ValueZoom
         End Get
         Set(ByVal Value As Integer)
-            ' Zero or negative zoom falls back to 100.
-            _ValueZoom = IIf(Value <= 0, 100, Value)
+            ' A zoom of 60 or less, where the scaled font size and heights are no longer positive,
+            ' falls back to 100.
+            _ValueZoom = IIf(Value <= 60, 100, Value)
             SetSizeValue()
         End Set
     End Property
@@ -301,7 +302,7 @@ Partial Public Class ucNumber
             ' Normalises the new text and records it as the baseline without raising change
             ' events.
             Valid(False)
-            txtValue.ToolTip = IIf(txtValue.CalcBestSize().Width > txtValue.Width, MyBase.Text, "")
+            txtValue.ToolTip = IIf(txtValue.CalcBestSize().Width > txtValue.Width, txtValue.Text, "")
         End Set
     End Property
 
