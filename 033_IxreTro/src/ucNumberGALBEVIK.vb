@@ -353,10 +353,10 @@ Public Class ucNumberGALBEVIK
                                         ' A mark typed at the start becomes "0,", or "-0," after a
                                         ' minus. The key is not handled here, so the mark itself
                                         ' is still inserted at the moved caret.
-                                        If (txtValue.SelectionStart = 0) Then
+                                        If (txtValue.SelectionStart = 0 And Not e.Handled) Then
                                             Me.ActiveControl.Text = "0" + Me.ActiveControl.Text
                                             txtValue.SelectionStart = 1
-                                        ElseIf (txtValue.SelectionStart = 1 And Strings.Left(Me.ActiveControl.Text, 1) = "-") Then
+                                        ElseIf (txtValue.SelectionStart = 1 And Strings.Left(Me.ActiveControl.Text, 1) = "-" And Not e.Handled) Then
                                             Me.ActiveControl.Text = "-0" + Mid(Me.ActiveControl.Text, 2)
                                             txtValue.SelectionStart = 2
                                         End If
@@ -405,6 +405,8 @@ Public Class ucNumberGALBEVIK
                 End If
             Case Keys.Delete
                 If IsReadOnlyMode() Then e.Handled = True
+            Case Keys.Insert
+                If e.Shift AndAlso IsReadOnlyMode() Then e.Handled = True
         End Select
 
 
@@ -425,6 +427,7 @@ Public Class ucNumberGALBEVIK
     ''' </summary>
     Private Sub Valid(ByVal pChange As Boolean)
         Dim strSeparator As String = Mid(Format(1000, "###,##0"), 2, 1)
+        Dim strSeparatorComma As String = Mid(Format(0, "0.0"), 2, 1)
         ' Group separators are removed before IsNumeric and formatting, and Format puts them back.
         If _ValueThousandSeparator = True And strSeparator <> "" Then txtValue.Text = txtValue.Text.Replace(strSeparator, "")
         If txtValue.Text = "" Then
@@ -435,9 +438,9 @@ Public Class ucNumberGALBEVIK
             If Not _ValueMinus And InStr(txtValue.Text, "-") > 0 Then
                 txtValue.Text = Replace(txtValue.Text, "-", "")
             End If
-            If _ValueDecimal = 0 And InStr(txtValue.Text, ".") > 0 Then
-                ' Without decimals, the text is cut at the first "." without rounding.
-                txtValue.Text = Strings.Left(txtValue.Text, InStr(txtValue.Text, ".") - 1)
+            If _ValueDecimal = 0 And InStr(txtValue.Text, strSeparatorComma) > 0 Then
+                ' Without decimals, the text is cut at the first decimal mark without rounding.
+                txtValue.Text = Strings.Left(txtValue.Text, InStr(txtValue.Text, strSeparatorComma) - 1)
             End If
             ' Too many integer digits clear the value rather than cutting it. With ValueSize 5 and
             ' ValueDecimal 2, 1234.5 has 4 digits, which is more than 3, so the box is emptied.
@@ -505,7 +508,7 @@ Public Class ucNumberGALBEVIK
     End Function
 
     Private Sub txtValueLong_Click(sender As System.Object, e As System.EventArgs) Handles txtValueLong.Click
-        RaiseEvent ValuePressCtrl()
+        PressCtrl()
     End Sub
 
     ''' <summary>
