@@ -112,8 +112,8 @@ Public Class ucPathChooser
             Return _ValueZoom
         End Get
         Set(value As Integer)
-            ' A zero or negative zoom falls back to 100.
-            _ValueZoom = IIf(value <= 0, 100, value)
+            ' A zoom of 60 or lower, where the size factor is no longer positive, falls back to 100.
+            _ValueZoom = IIf(value <= 60, 100, value)
             SetSizeValue()
         End Set
     End Property
