@@ -462,8 +462,13 @@ Public Class ucRTF
 
         ' Font size grows 2.5 points per point of zoom above 100 relative to 8.25. For example,
         ' zoom 100 gives 8.25, 120 gives 12.375 and 140 gives 16.5.
-        txtValue.Font = New System.Drawing.Font(txtValue.Font.Name, CSng(8.25 * (1 + (2.5 * (_ValueZoom - 100) / 100))))
-        gcValue.AppearanceCaption.Font = New System.Drawing.Font(txtValue.Font.Name, CSng(8.25 * (1 + (2.5 * (_ValueZoom - 100) / 100))))
+        Dim sngSize As Single = CSng(8.25 * (1 + (2.5 * (_ValueZoom - 100) / 100)))
+        If sngSize > 0 AndAlso txtValue.Font.Size <> sngSize Then
+            txtValue.Font = New System.Drawing.Font(txtValue.Font.Name, sngSize)
+        End If
+        If sngSize > 0 AndAlso (gcValue.AppearanceCaption.Font.Size <> sngSize OrElse gcValue.AppearanceCaption.Font.Name <> txtValue.Font.Name) Then
+            gcValue.AppearanceCaption.Font = New System.Drawing.Font(txtValue.Font.Name, sngSize)
+        End If
 
         ' The regular and bold caption fonts are rebuilt only when the size changes, so switching
         ' emphasis reuses cached fonts.
@@ -491,7 +496,7 @@ Public Class ucRTF
             ' This undoes either emphasis for the matching edition.
             Select Case Application.ProductName
                 Case "WfpGALBEVIK", "WinforstProGALBEVIK"
-                    gcValue.AppearanceCaption.ForeColor = Color.FromArgb(0, 0, 0, 0)
+                    gcValue.AppearanceCaption.ForeColor = Color.Empty
                 Case Else
                     gcValue.AppearanceCaption.Font = font_Regular
             End Select
@@ -551,6 +556,7 @@ Public Class ucRTF
                 If _ValueLock Or Not _ValueEnabled Then
                     e.Handled = True
                 Else
+                    e.Handled = Not (IsCorrect(e.KeyChar))
                 End If
             Case Else
                 If _ValueLock Or Not _ValueEnabled Then
