@@ -53,6 +53,7 @@ Public Class ucRTFRLP
     ''' buttons, keeping the selection's font name and size.
     ''' </summary>
     Private Sub tsb_Bold_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsb_Bold.Click
+        If richTextBox.SelectionFont Is Nothing Then Exit Sub
         If tsb_Bold.CheckState = CheckState.Checked Then
 
             If tsb_Italic.CheckState = CheckState.Checked Then
@@ -77,6 +78,7 @@ Public Class ucRTFRLP
     End Sub
 
     Private Sub tsb_Italic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsb_Italic.Click
+        If richTextBox.SelectionFont Is Nothing Then Exit Sub
         If tsb_Italic.CheckState = CheckState.Checked Then
 
             If tsb_Bold.CheckState = CheckState.Checked Then
@@ -123,10 +125,11 @@ Public Class ucRTFRLP
     End Sub
 
     ''' <summary>
-    ''' Each If reassigns font1, so only the last one decides the style. Both buttons checked gives
-    ''' Bold Or Italic, anything else Regular. The size always comes from the combo text.
+    ''' Each If sets font1 only for its own combination of the two buttons, so the style follows both
+    ''' buttons. The size always comes from the combo text.
     ''' </summary>
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tscb_FontSize.SelectedIndexChanged
+        If richTextBox.SelectionFont Is Nothing Then Exit Sub
 
         If (tsb_Bold.CheckState = CheckState.Checked And tsb_Italic.CheckState = CheckState.Unchecked) Then
             font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Bold)
@@ -136,13 +139,13 @@ Public Class ucRTFRLP
 
         If (tsb_Italic.CheckState = CheckState.Checked And tsb_Bold.CheckState = CheckState.Unchecked) Then
             font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Italic)
-        Else
+        ElseIf tsb_Bold.CheckState = CheckState.Unchecked Then
             font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Regular)
         End If
 
         If tsb_Italic.CheckState = CheckState.Checked And tsb_Bold.CheckState = CheckState.Checked Then
             font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Bold Or FontStyle.Italic)
-        Else
+        ElseIf tsb_Bold.CheckState = CheckState.Unchecked And tsb_Italic.CheckState = CheckState.Unchecked Then
             font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Regular)
         End If
 
@@ -215,7 +218,9 @@ Public Class ucRTFRLP
     Private Sub doc_PrintPage(sender As Object, e As Drawing.Printing.PrintPageEventArgs) Handles doc_Print.PrintPage
         ' Prints the plain Text in the control's base font, clipped to the control's current size,
         ' on one page. Rich formatting is not printed.
-        e.Graphics.DrawString(richTextBox.Text, New Font(richTextBox.Font.Name, richTextBox.Font.Size), Brushes.Black, New RectangleF(0, 0, richTextBox.Width, richTextBox.Height))
+        Using printFont As New Font(richTextBox.Font.Name, richTextBox.Font.Size)
+            e.Graphics.DrawString(richTextBox.Text, printFont, Brushes.Black, New RectangleF(0, 0, richTextBox.Width, richTextBox.Height))
+        End Using
     End Sub
 
     Private Sub tsb_ZoomMinus_Click(sender As Object, e As EventArgs) Handles tsb_ZoomMinus.Click
@@ -339,6 +344,11 @@ Public Class ucRTFRLP
         ' delete
         If e.KeyValue = 46 OrElse e.KeyValue = 8 Then
             ' If readonly, disallow delete and backspace
+            If IsReadOnlyMode() Then
+                e.Handled = True
+            End If
+        ElseIf e.KeyCode = Keys.X AndAlso e.Control Then
+            ' If readonly, disallow cut
             If IsReadOnlyMode() Then
                 e.Handled = True
             End If
