@@ -34,6 +34,7 @@ Partial Public Class ucText
     Private font_Bold As Font
     Private font_Bold_underline As Font
     Private font_Underline As Font
+    Private font_Value As Font
 
     Sub ShowFormToolTip(pFTT As FormToolTip)
         _FormToolTip = pFTT
@@ -210,8 +211,9 @@ Partial Public Class ucText
             Return _ValueZoom
         End Get
         Set(ByVal Value As Integer)
-            ' Zero or negative zoom falls back to 100 percent.
-            _ValueZoom = IIf(Value <= 0, 100, Value)
+            ' A zoom of 60 or less, where the scaled font size and heights are no longer positive,
+            ' falls back to 100 percent.
+            _ValueZoom = IIf(Value <= 60, 100, Value)
             SetSizeValue()
         End Set
     End Property
@@ -603,18 +605,28 @@ Partial Public Class ucText
         End If
         ' At zoom 120 the box font is 8.25 * 1.5 = 12.375. The labels use factor 1.3 and get
         ' 10.395.
-        txtValue.Font = New Font(txtValue.Font.Name, 8.25 * (1 + 2.5 * (_ValueZoom - 100) / 100))
-        txtValueLong.Font = New Font(txtValue.Font.Name, 8.25 * (1 + 1.3 * (_ValueZoom - 100) / 100))
-        lbHeader.Font = New Font(txtValue.Font.Name, 8.25 * (1 + 1.3 * (_ValueZoom - 100) / 100))
+        Dim sngValueSize As Single = CSng(8.25 * (1 + 2.5 * (_ValueZoom - 100) / 100))
+        Dim sngLabelSize As Single = CSng(8.25 * (1 + 1.3 * (_ValueZoom - 100) / 100))
+        If txtValue.Font.Size <> sngValueSize OrElse txtValue.Font.Style <> FontStyle.Regular Then
+            txtValue.Font = New Font(txtValue.Font.Name, sngValueSize)
+            If font_Value IsNot Nothing Then font_Value.Dispose()
+            font_Value = txtValue.Font
+        End If
         txtValueLong.Visible = False
 
         ' The four styled fonts are built only here, and again only when the label size changes.
         ' SetFontValue assigns them, so it relies on SetSizeValue having run once.
-        If font_Regular Is Nothing OrElse font_Regular.Size <> lbHeader.Font.Size Then
-            font_Regular = New Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, FontStyle.Regular)
-            font_Bold = New Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, FontStyle.Bold)
-            font_Bold_underline = New Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, FontStyle.Bold Or FontStyle.Underline)
-            font_Underline = New Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, FontStyle.Underline)
+        If font_Regular Is Nothing OrElse font_Regular.Size <> sngLabelSize Then
+            Dim fntOld As Font() = {font_Regular, font_Bold, font_Bold_underline, font_Underline}
+            font_Regular = New Font(txtValue.Font.Name, sngLabelSize, FontStyle.Regular)
+            font_Bold = New Font(txtValue.Font.Name, sngLabelSize, FontStyle.Bold)
+            font_Bold_underline = New Font(txtValue.Font.Name, sngLabelSize, FontStyle.Bold Or FontStyle.Underline)
+            font_Underline = New Font(txtValue.Font.Name, sngLabelSize, FontStyle.Underline)
+            lbHeader.Font = font_Regular
+            txtValueLong.Font = font_Regular
+            For Each fnt As Font In fntOld
+                If fnt IsNot Nothing Then fnt.Dispose()
+            Next
         End If
 
         SetFontValue()
