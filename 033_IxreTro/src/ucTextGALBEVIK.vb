@@ -290,6 +290,10 @@ Public Class ucTextGALBEVIK
                 If IsReadOnlyMode() Then
                     e.Handled = True
                 End If
+            Case Keys.Insert
+                If e.Shift AndAlso IsReadOnlyMode() Then
+                    e.Handled = True
+                End If
             Case Keys.Enter
                 ' Without a ValuePressEnter handler, Enter acts like Tab.
                 If CType(Me.txtValue.Parent, ucTextGALBEVIK).ValuePressEnterEvent Is Nothing Then
@@ -371,7 +375,7 @@ Public Class ucTextGALBEVIK
     End Function
 
     Private Sub txtValueLong_Click(sender As Object, e As EventArgs) Handles txtValueLong.Click
-        RaiseEvent ValuePressCtrl()
+        PressCtrl()
     End Sub
 
     Private Sub ucText_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
