@@ -381,7 +381,7 @@ Public Class TaxTotalType
     <XmlIgnoreAttribute()> _
     Public ReadOnly Property TaxSubtotalSpecified() As Boolean
         Get
-            Return Me.TaxSubtotal.Count <> 0
+            Return Me.TaxSubtotal IsNot Nothing AndAlso Me.TaxSubtotal.Count <> 0
         End Get
     End Property
 
