@@ -513,9 +513,10 @@ Public Class ucControlsPolter
             ' An earlier temp copy with the same file name is replaced.
             If System.IO.File.Exists(fileName) Then System.IO.File.Delete(fileName)
 
-            Dim fs As System.IO.FileStream = New System.IO.FileStream(fileName, IO.FileMode.Create, IO.FileAccess.Write)
-            fs.Write(fileContent, 0, fileContent.Length)
-            fs.Close()
+            Using fs As System.IO.FileStream = New System.IO.FileStream(fileName, IO.FileMode.Create, IO.FileAccess.Write)
+                fs.Write(fileContent, 0, fileContent.Length)
+                fs.Close()
+            End Using
 
             C_PrintXtra.OpenFile(fileName)
 
@@ -825,8 +826,8 @@ Public Class ucControlsPolter
             sqlSelect &= " LEFT JOIN ADR ON ADR.ID=0" & customerId
         End If
 
-        ' Rows with NULL UNZULASSIG are excluded here, unlike the ISNULL test in the other lists.
-        sqlSelect &= " WHERE T_GEMEINDE.UNZULASSIG=0 "
+        ' Rows with NULL UNZULASSIG count as allowed, as in the other lists.
+        sqlSelect &= " WHERE ISNULL(T_GEMEINDE.UNZULASSIG,0)=0 "
 
         If customerId <> "" Then
 
