@@ -759,6 +759,7 @@ Public Class ucHabLos
             Me.uchVertragLos.Value = TableRef.Rows(0)("NUMMER")
             Me.uchVertragLos.ValuePressCtrlOK = "ID"
         End If
+        F_Vertrag_Auswahl.Dispose()
     End Sub
     Private Sub uctLosNr_ValuePressCtrl() Handles uctLosNr.ValuePressCtrl
         ' This local collection shadows the class field colString, and its keys are used only for
