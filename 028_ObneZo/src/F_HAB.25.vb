@@ -398,6 +398,7 @@ Partial Public Class F_HAB
             uchVertragLos.ValuePressCtrlOK = "ID"
             tb = Nothing
         End If
+        frmVertragAusw.Dispose()
     End Sub
 
 
