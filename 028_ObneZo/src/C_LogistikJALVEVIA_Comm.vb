@@ -201,6 +201,7 @@ Public Class C_LogistikJALVEVIA_Comm
       blDisp = True
       uchVertrag.ValuePressCtrlOK = "ID"
     End If
+    F.Dispose()
     Return blDisp
   End Function
 
