@@ -700,7 +700,7 @@ Partial Public Class ucHabPolter
             strTab &= " LEFT JOIN ADR ON ADR.ID=0" & strIdAdrWbHab
         End If
 
-        strTab &= " WHERE T_GEMEINDE.UNZULASSIG=0 "
+        strTab &= " WHERE ISNULL(T_GEMEINDE.UNZULASSIG,0)=0 "
         If strIdAdrWbHab <> "" Then
             ' When an address column is NULL, ISNULL compares the municipality column with itself
             ' and the filter passes. A municipality whose own column is NULL still drops out,
