@@ -300,7 +300,7 @@ Partial Public Class ucAdr1
     Private Sub uchGemeinde_ValueDataSource() Handles uchGemeinde.ValueDataSource
         Dim Sql As String
 
-        Sql = "SELECT T_GEMEINDE.ID, T_GEMEINDE.NUMMER, T_GEMEINDE.LANG FROM T_GEMEINDE WHERE T_GEMEINDE.UNZULASSIG=0" &
+        Sql = "SELECT T_GEMEINDE.ID, T_GEMEINDE.NUMMER, T_GEMEINDE.LANG FROM T_GEMEINDE WHERE ISNULL(T_GEMEINDE.UNZULASSIG,0)=0" &
             IIf(uchNationen.ValueID <> "", " AND ID_T_NATIONEN = 0" & uchNationen.ValueID, "") &
             IIf(uchBundesland.ValueID <> "", " AND ID_T_BUNDESLAND = 0" & uchBundesland.ValueID, "") &
             IIf(uchLandkreis.ValueID <> "", " AND ID_T_LANDKREIS = 0" & uchLandkreis.ValueID, "") &
@@ -469,7 +469,7 @@ Partial Public Class ucAdr1
         If uchGemeinde.ValueID <> "" Then
             tData = C_Data.Table(" SELECT T_GEMEINDE.ID" &
                                 " FROM T_GEMEINDE" &
-                                " WHERE T_GEMEINDE.ID = " & uchGemeinde.ValueID & " AND T_GEMEINDE.UNZULASSIG=0" &
+                                " WHERE T_GEMEINDE.ID = " & uchGemeinde.ValueID & " AND ISNULL(T_GEMEINDE.UNZULASSIG,0)=0" &
                                 If(uchNationen.ValueID <> "", " AND ID_T_NATIONEN = 0" & uchNationen.ValueID, "") &
                                 If(uchBundesland.ValueID <> "", " AND ID_T_BUNDESLAND = 0" & uchBundesland.ValueID, "") &
                                 If(uchLandkreis.ValueID <> "", " AND ID_T_LANDKREIS = 0" & uchLandkreis.ValueID, ""))
