@@ -44,7 +44,7 @@ Public Class ucGridDCAssitent
         AssistentFrom = _strAssistentFrom
         ' Captions elsewhere are read from ColString by these keys.
         ColString = C_Loc.LoadColString(0, "1000,1003,1004,1006,1007,1008,1009,1010,6,91,157,205,223,311,214,215,222,254,573,576,857,997,1277,1460,2192,2194,2213,487,495,2200," &
-                                           " 2211,2199,2201,2205,2209,2206,2207,2179,2264,2197,2196,2198,2252,2203,2202,2204,2229,2230," &
+                                           " 2211,2199,2201,2205,2209,2206,2207,2179,2264,2269,2197,2196,2198,2252,2203,2202,2204,2229,2230," &
                                             " 2191,2270,2243,2287,2214,2703,5204,511", "")
 
         ' " {0}" is appended so String.Format in CustomDrawCell can insert the column caption.
@@ -1359,7 +1359,7 @@ Public Class ucGridDCAssitent
             If Not DatumLieferVon.HasValue Then
                 With Table("SELECT  DATUM_LIEFER_VON,DATUM_LIEFER_BIS" &
                            " FROM VERTRAG_KOPF" &
-                           " WHERE ID = " & dtDC.Rows(ii).Item("ID_VERTRAG_KOPF"))
+                           " WHERE ID = 0" & dtDC.Rows(ii).Item("ID_VERTRAG_KOPF"))
                     ' Example: contract window 01.03 to 31.03 and a row from 25.02 triggers the
                     ' message because the row starts early.
                     If .Rows.Count > 0 Then
