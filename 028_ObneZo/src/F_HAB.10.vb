@@ -446,20 +446,20 @@ Partial Public Class F_HAB
                 ' the question.
                 If blIstKSt And bbiNeu.Tag <> "NEW" Then
                     ' For a head being edited, look for other group members thicker than the head.
-                    strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & " AND ID <> " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & " AND DM > " & CDec(ucnDm.Value)
+                    strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & " AND ID <> " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & " AND DM > " & CalbeTra.c_format.to_decimal(ucnDm.Value).ToString(CultureInfo.InvariantCulture)
                 ElseIf blIstFst Then
                     If bbiNeu.Tag = "NEW" Then
-                        strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND (ID = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " OR ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " )  AND DM < " & CDec(ucnDm.Value)
+                        strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND (ID = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " OR ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " )  AND DM < " & CalbeTra.c_format.to_decimal(ucnDm.Value).ToString(CultureInfo.InvariantCulture)
                     Else
                         ' When editing a member, only the head and members with a lower ID count
                         ' as earlier items.
-                        strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND (ID = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " OR (ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " AND ID < " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & "))  AND DM < " & CDec(ucnDm.Value)
+                        strSql = "SELECT ID FROM HAB WHERE ID_HAB_KOPF = " & IdHabKopf & " AND (ID = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " OR (ID_HAB_KLST = " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID_HAB_KLST").ToString() & " AND ID < " & gvHabdaten.GetDataRow(gvHabdaten.FocusedRowHandle)("ID").ToString() & "))  AND DM < " & CalbeTra.c_format.to_decimal(ucnDm.Value).ToString(CultureInfo.InvariantCulture)
                     End If
                 End If
 
                 ' And and Or evaluate both sides. The query only runs for an edited head or for
                 ' any member.
-                If (blIstKSt And bbiNeu.Tag <> "NEW") Or blIstFst Then
+                If ((blIstKSt And bbiNeu.Tag <> "NEW") Or blIstFst) AndAlso ucnDm.Value <> "" Then
                     Dim dtFST As DataTable
                     dtFST = C_Data.Table(strSql)
                     If dtFST.Rows.Count > 0 Then
