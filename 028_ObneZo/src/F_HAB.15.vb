@@ -173,12 +173,12 @@ Partial Public Class F_HAB
                 Next
                 ' Wrapping both the list and the name in semicolons matches whole control names
                 ' only. For example, "ucnLaenge;ucnStk" becomes ";ucnLaenge;ucnStk;", and removing
-                ' ";ucnStk;" leaves ";ucnLaenge". For EINZEL capture types the piece count is
+                ' ";ucnStk;" leaves "ucnLaenge". For EINZEL capture types the piece count is
                 ' therefore never a follow field.
                 If Result <> "" AndAlso InStr(";" & Result & ";", ";ucnStk;") <> 0 Then
                     ' Prüfen ob es Einzelstammart ist 
                     If C_Data.Table("SELECT ID FROM T_ERFASSUNGSART WHERE TYP = 'EINZEL' AND ID = " & uchErfassungsart.ValueID).Rows.Count = 1 Then
-                        Result = (";" & Result & ";").ToString.Replace(";ucnStk;", "")
+                        Result = (";" & Result & ";").ToString.Replace(";ucnStk;", ";").Trim(";"c)
                     End If
 
                 End If
