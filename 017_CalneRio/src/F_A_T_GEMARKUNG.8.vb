@@ -313,12 +313,11 @@ Partial Public Class F_A_T_GEMARKUNG
     End Sub
 
     Private Sub InsertGeo(ID_T_GEMARKUNG As Integer, strTyp As String, strInfo As String, strSqlGeo As String)
-        C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & strSqlGeo & ")",
-                          {C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)})
-        Dim idGeo As Integer = CInt(C_Data.Table("SELECT IDENT_CURRENT('GEO_POSITION')").Rows(0)(0))
-        C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG_GEO (ID_T_GEMARKUNG,TYP,INFO,ID_GEO_POSITION) VALUES (@ID_T_GEMARKUNG,@TYP,@INFO,@ID_GEO_POSITION)",
-                          {C_Data.ParBindInt32("ID_T_GEMARKUNG", ID_T_GEMARKUNG), C_Data.ParBindNVarCh("TYP", 20, strTyp),
-                           C_Data.ParBindNVarCh("INFO", 200, Strings.Left(strInfo, 200), True), C_Data.ParBindInt32("ID_GEO_POSITION", idGeo)})
+        ' One batch, so the link takes the identity of this insert.
+        C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & strSqlGeo & ")" &
+                          " INSERT INTO T_GEMARKUNG_GEO (ID_T_GEMARKUNG,TYP,INFO,ID_GEO_POSITION) VALUES (@ID_T_GEMARKUNG,@TYP,@INFO,SCOPE_IDENTITY())",
+                          {C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User), C_Data.ParBindInt32("ID_T_GEMARKUNG", ID_T_GEMARKUNG), C_Data.ParBindNVarCh("TYP", 20, strTyp),
+                           C_Data.ParBindNVarCh("INFO", 200, Strings.Left(strInfo, 200), True)})
     End Sub
 
     ''' <summary>
