@@ -258,13 +258,11 @@ Partial Public Class F_A_T_QUASATOR
                 Return 0
         End Select
 
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & drData("SQL_GEO").ToString & ")",
-                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User)})
-        Dim idGeo As Integer = CInt(DorlaVex.C_Data.Table("SELECT IDENT_CURRENT('GEO_POSITION')").Rows(0)(0))
-
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR,ID_GEO_POSITION) VALUES (@ID_T_QUASATOR,@ID_GEO_POSITION)",
-                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID_T_QUASATOR", CInt("0" & pIdQuasator)),
-                                                                               DorlaVex.C_Data.ParBindInt32("ID_GEO_POSITION", idGeo)})
+        ' One batch, so the link takes the identity of this insert.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO GEO_POSITION (ID_USERS_ANDERUNG,ID_USERS,DATUM,DATUM_ANDERUNG,GEO) VALUES (@ID_USERS,@ID_USERS,GETDATE(),GETDATE()," & drData("SQL_GEO").ToString & ")" &
+                                   " INSERT INTO T_QUASATOR_GEO (ID_T_QUASATOR,ID_GEO_POSITION) VALUES (@ID_T_QUASATOR,SCOPE_IDENTITY())",
+                                   New Microsoft.Data.SqlClient.SqlParameter() {DorlaVex.C_Data.ParBindInt32("ID_USERS", C_SharedData.ID_User),
+                                                                               DorlaVex.C_Data.ParBindInt32("ID_T_QUASATOR", CInt("0" & pIdQuasator))})
         Return CInt(DorlaVex.C_Data.Table("SELECT IDENT_CURRENT('T_QUASATOR_GEO')").Rows(0)(0))
     End Function
 
