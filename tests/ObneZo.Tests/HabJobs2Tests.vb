@@ -60,6 +60,33 @@ Public Class HabJobs2Tests
                                                   Ids("SELECT ID_HAB FROM HAB_RECH_DATA"), Ids("SELECT ID_T_KLST FROM HAB WHERE ID = 1")))
     End Sub
 
+    <Fact>
+    Public Sub StackHead_ItsDiameterEmptied_IsCheckedAsAnEntryWithoutOne()
+        MasterRows()
+        For Each q In {"INSERT INTO T_KLST (ID, KURZ, LANG, IST_KSTUCK, IST_FSTUCK, LDNR) VALUES (1, N'K', N'Kopfstück', 1, 0, 1), (2, N'F', N'Folgestück', 0, 1, 2)",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, ID_T_GKL, ID_T_KLST, ID_HAB_KLST, LAENGE, DM, MENGE, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 1, 1, 1, 10, 40, 1.26, 1.26, 1), (1, N'2', 1, 1, 1, 1, 1, 2, 1, 10, 30, 0.71, 0.71, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1), (2)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' The stack head's diameter emptied and saved: the save goes on to its checks.
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
+                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
+                Type(Field(Of Object)(Field(Of Object)(hab, "ucHDS"), "ucnDm"), "")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        ' Refused as an entry without its volume, as any entry without a diameter is.
+        Assert.Contains("FE-GL-10", Messages())
+    End Sub
+
     ''' <summary>Notices 1-3 with an entry each (sold to the outgoing invoices' category), entry 2 invoiced; pStep runs on their serial change, all ticked, as the main window's item opens it.</summary>
     Friend Shared Function OnSerialChange(ByVal pStep As Action(Of Global.ObneZo.F_BM_SerienAnderung)) As Exception
         For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_AUSGANGSRECHNUNG, IST_RECHNUNG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 1)",
