@@ -698,6 +698,7 @@ Public Class ucBRIRIVO_ControlsALB
             uctGeoPositionLat.Value = S_CoordLat
             uctGeoPositionLong.Value = S_CoordLong
         End If
+        F1.Dispose()
         ' The DMS display is refreshed even when the dialog is cancelled.
         uctGeoPosition_ValueChanged()
     End Sub
@@ -751,14 +752,17 @@ Public Class ucBRIRIVO_ControlsALB
                 uchAbfOrt.ValuePressCtrlOK = "ID"
 
                 Dim Tab As DataTable = DorlaVex.C_Data.Table(S)
+                Dim sLager As String = ""
 
                 For i = 0 To Tab.Rows.Count - 1
                     uchAbfOrt.ValueID = IDs
-                    uchAbfOrt.Value = Tab.Rows(i).Item("LAGER") & IIf(i = Tab.Rows.Count - 1, "", ", ")
+                    sLager &= Tab.Rows(i).Item("LAGER") & IIf(i = Tab.Rows.Count - 1, "", ", ")
+                    uchAbfOrt.Value = sLager
                 Next
                 Tab = Nothing
             End If
         End If
+        FAbfrOrt.Dispose()
     End Sub
     Private Sub uchAbfOrt_ValueDataSource() Handles uchAbfOrt.ValueDataSource
         Dim S As String
@@ -916,7 +920,7 @@ Public Class ucBRIRIVO_ControlsALB
                 If Not (uchHolzart.ValueLock) Then
                     uchHolzart.ValueID = Tab.Rows(0).Item("ID_T_HOLZART").ToString
                     uchHolzart.Value = Tab.Rows(0).Item("T_HOLZART_KURZ").ToString
-                    uchHolzart.ValueLong = Tab.Rows(0).Item("T_HOLZART_KURZ").ToString
+                    uchHolzart.ValueLong = Tab.Rows(0).Item("T_HOLZART_LANG").ToString
                 End If
                 If Not (uchGKL.ValueLock) Then
                     uchGKL.ValueID = Tab.Rows(0).Item("ID_T_GKL").ToString
