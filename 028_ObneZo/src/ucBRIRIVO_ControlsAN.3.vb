@@ -211,6 +211,7 @@ Partial Public Class ucBRIRIVO_ControlsAN
             uctGeoPositionLat.Value = _resultLat
             uctGeoPositionLong.Value = _resultLong
         End If
+        _f.Dispose()
 
         uctGeoPosition_ValueChanged()
 
