@@ -450,6 +450,7 @@ Public Class ucBRIRIVO_ControlsBM
             uctGeoPositionLat.Value = lat
             uctGeoPositionLong.Value = [long]
         End If
+        fConvert.Dispose()
         uctGeoPosition_ValueChanged()
     End Sub
     '---------------------------------------------------------------------
@@ -845,13 +846,16 @@ Public Class ucBRIRIVO_ControlsBM
                 Dim Dat As DataTable = DorlaVex.C_Data.Table(select_txt)
 
                 Dim i As Integer
+                Dim lager_txt As String = ""
                 For i = 0 To Dat.Rows.Count - 1
                     uchAbfOrt.ValueID = strh
-                    uchAbfOrt.Value = Dat.Rows(i).Item("LAGER") & IIf(i = Dat.Rows.Count - 1, "", ", ")
+                    lager_txt = lager_txt & Dat.Rows(i).Item("LAGER") & IIf(i = Dat.Rows.Count - 1, "", ", ")
+                    uchAbfOrt.Value = lager_txt
                 Next
                 Dat = Nothing
             End If
         End If
+        fAbfrOrt.Dispose()
     End Sub
     '---------------------------------------------------------------------
     Private Sub uchEinkaufer_ValueDataSource() Handles uchEinkaufer.ValueDataSource
