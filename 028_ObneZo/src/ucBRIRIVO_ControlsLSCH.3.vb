@@ -549,6 +549,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCH
             uctGeoPositionLat.Value = vLat
             uctGeoPositionLong.Value = vLong
         End If
+        native.Dispose()
         uctGeoPosition_ValueChanged()
     End Sub
 
