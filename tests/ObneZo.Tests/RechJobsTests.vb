@@ -367,6 +367,20 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub ucAngebotKopf_edit_NewOfferWithoutCustomer_OpensWithItsDefaults()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ANGEBOTSTATUS (KURZ, LANG, NUMMER, STANDART, LDNR) VALUES (N'OFFEN', N'Offen', N'1', 1, 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF (ID_ACL) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO ANGEBOT_KOPF_FREE (ID_ANGEBOT_KOPF) VALUES (1)")
+        ' The wizard's header page of a new offer that has no customer yet.
+        Using f As New Form, page As New Global.ObneZo.ucAngebotKopf_edit(True)
+            f.Controls.Add(page)
+            f.Show()
+            page.Run(1, False, True, True)
+            Assert.Equal("|Offen", M(page, "uchKatPreise").ValueID & "|" & M(page, "uchStatus").ValueLong)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Storno_ReleasedInvoice_TheCancellationDocumentIsWritten()
         LanviVo.C_SharedData.WindowsTempPath = _dir & IO.Path.DirectorySeparatorChar ' the documents are kept in the database
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG) VALUES (N'KUNDE', N'Kunde', N'K', 0, 1)")
