@@ -17,6 +17,15 @@ Partial Public Class ucVertragKopf_edit
         Dim id As Integer = 0
         Dim file As New FileInfo(pFilePath)
         Dim strpfad As String = file.FullName
+        ' The file is opened before its row is inserted, so a file that cannot be read leaves no
+        ' empty row behind.
+        Dim stream As FileStream
+        Try
+            stream = New FileStream(strpfad, FileMode.Open, FileAccess.Read)
+        Catch ex As Exception
+            C_MssgBox.Meldung("FE-GL-66{" & strpfad & "}{" & vbNewLine & ex.ToString & "}", ucMssgBoxTyp.Critical, "", "")
+            Return 0
+        End Try
         ' ORDNUNG is the current grid row count plus one, so a new document goes to the end: with
         ' 3 rows shown it gets 4. During a multi-file drop the grid is refreshed only after the
         ' loop, so every file in one batch gets the same number. The row is inserted first and the
@@ -24,8 +33,6 @@ Partial Public Class ucVertragKopf_edit
         id = C_Data.Table("INSERT INTO VERTRAG_KOPF_DOKUMENTE (ID_VERTRAG_KOPF,DOKUMENT,ORDNUNG) " &
                             "OUTPUT INSERTED.ID " &
                               " VALUES(" & IdVertragKopf & ", '" & file.Name.ToString.Replace("'", "''") & "'," & gvKopfDoc.RowCount + 1 & ")").Rows(0)(0)
-        'FileStream öffnen
-        Dim stream As New FileStream(strpfad, FileMode.Open, FileAccess.Read)
 
         'Datei in ein Byte-Array einlesen
         Dim dokument(stream.Length - 1) As Byte
@@ -53,7 +60,7 @@ Partial Public Class ucVertragKopf_edit
         If MeinStrArr IsNot Nothing AndAlso MeinStrArr.Length > 0 Then
             For Each File As String In MeinStrArr
                 If DokumenteSave(File) = 0 Then
-                    Exit Sub
+                    Exit For
                 End If
             Next
             RefreshHabKopfDoc(0)
@@ -116,10 +123,8 @@ Partial Public Class ucVertragKopf_edit
                     File.Delete(tempfile)
                 End If
                 Dim inStream As New FileStream(tempfile, FileMode.Create, FileAccess.Write)
-                ' UBound is one less than the length, so the last byte of the blob is not written.
-                ' With blobs from DokumenteSave this is the padding byte, and the temp file
-                ' matches the original size.
-                inStream.Write(FileData, 0, UBound(FileData))
+                ' DokumenteSave stores the file's bytes exactly, so all of them are written.
+                inStream.Write(FileData, 0, FileData.Length)
                 inStream.Close()
 
                 C_PrintXtra.OpenFile(tempfile)
@@ -155,7 +160,7 @@ Partial Public Class ucVertragKopf_edit
                 ' Renumbers the remaining documents of this contract header to 1..n in their old
                 ' order, e.g. ORDNUNG 1,2,4 becomes 1,2,3 after deleting the third. It runs in the
                 ' same transaction as the delete, so an error rolls back both.
-                C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF_DOKUMENTE SET ORDNUNG = A.RANK FROM VERTRAG_KOPF_DOKUMENTE INNER JOIN (SELECT ID,RANK() OVER (PARTITION BY ID_VERTRAG_KOPF ORDER BY ORDNUNG) AS RANK FROM VERTRAG_KOPF_DOKUMENTE WHERE ID_VERTRAG_KOPF = " & IdVertragKopf & ") A ON A.ID = VERTRAG_KOPF_DOKUMENTE.ID")
+                C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF_DOKUMENTE SET ORDNUNG = A.RANK FROM VERTRAG_KOPF_DOKUMENTE INNER JOIN (SELECT ID,ROW_NUMBER() OVER (PARTITION BY ID_VERTRAG_KOPF ORDER BY ORDNUNG, ID) AS RANK FROM VERTRAG_KOPF_DOKUMENTE WHERE ID_VERTRAG_KOPF = " & IdVertragKopf & ") A ON A.ID = VERTRAG_KOPF_DOKUMENTE.ID")
                 C_Data.Commit()
 
                 ' The grid is not reloaded. Only the deleted row is removed from the bound table,
@@ -422,6 +427,12 @@ Partial Public Class ucVertragKopf_edit
     Private Sub uctORT_ValuePressCtrl() Handles uctORTES.ValuePressCtrl
         Dim sql As String = ""
         Dim id As Integer = 0
+
+        ' Without a nation the SQL below would be invalid, so the picker reports an empty choice.
+        If uchNationenES.ValueID = "" Then
+            C_MssgBox.ucMssgBox("Die Auswahl enthält keine Werte.$", ucMssgBoxTyp.Information, "", "")
+            Exit Sub
+        End If
 
         sql = " SELECT TSP_PLZ_ORT.ID ,TSP_PLZ_ORT.ORT AS '" & uctORTES.ValueCaption & "' " &
                   " FROM TSP_PLZ_ORT " &
