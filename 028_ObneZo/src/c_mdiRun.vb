@@ -1701,9 +1701,9 @@ Public Class c_mdiRun
 "LEFT JOIN T_OBRINO_MASSNAHMEN ON T_OBRINO_MASSNAHMEN.ID = OBRINO_KOPF.ID_T_OBRINO_MASSNAHMEN " &
 "WHERE OBRINO_KOPF.ID=0" & pIdKopf)
         ' No row, or no flag set, returns Nothing with no message. Flags come through a LEFT JOIN,
-        ' so a head without a matching T_OBRINO_MASSNAHMEN row yields NULL columns, and CBool throws
-        ' on those.
-        If tblTyp.Rows.Count > 0 Then
+        ' so a head without a matching T_OBRINO_MASSNAHMEN row yields NULL columns; it counts as a
+        ' type with no flag set.
+        If tblTyp.Rows.Count > 0 AndAlso Not IsDBNull(tblTyp.Rows(0)("IST_HOLZEINSCHLAG")) Then
             ' The first true flag wins, checked in this order: HOLZEINSCHLAG, PFLEGE, PFLANZUNG,
             ' KAEFER, SONSTIGES. PFLEGE is tested before PFLANZUNG even though the SELECT lists
             ' them the other way round. The chosen text is the rights node name passed on to the
