@@ -54,6 +54,31 @@ Public Class ObneZoAngebotTests
     End Sub
 
     <Fact>
+    Public Sub F_OBRINO_AppConfig_FieldTickedAsFilter_IsSavedAsAFilter()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_OBRINO_FELDER (TYP, FELD_NAME, LANG, DATATYPE, LDNR) VALUES (N'OBRINO_KOPF', N'FLAECHE', N'Fläche', N'DECIMAL', 1)")
+        Dim f As New Global.ObneZo.F_OBRINO_AppConfig()
+        Drive(f, Sub()
+                     f.RunMDI()
+                     Application.Run(f)
+                 End Sub,
+              Sub(m)
+                  m("bbiNeu").PerformClick()
+                  m("uctName").Value = "Revier Nord"
+                  ' On the harvest tab: the head's group and its field ticked for the detail list, the field as a filter.
+                  Dim uc = m("ucHE")
+                  Dim p As Func(Of String, Object) = Function(n) uc.GetType().GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(uc)
+                  Dim grp = CType(p("tlData"), DevExpress.XtraTreeList.TreeList).Nodes(0)
+                  grp.SetValue(p("colDetail"), True)
+                  grp.Nodes(0).SetValue(p("colDetail"), True)
+                  grp.Nodes(0).SetValue(p("colIST_FILTER"), True)
+                  m("bbiSpeichern").PerformClick()
+              End Sub)
+        Dim r = DorlaVex.C_Data.Table("SELECT IST_FILTER FROM OBRINO_APP_KONFIG_MASSNAHME_FIELDS")
+        Assert.Equal(1, r.Rows.Count)
+        Assert.True(CBool(r.Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub F_Rech_Autom_Group_RunWithoutAModel_TakesTheUsersStandardModel()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, GLOBAL_MODEL) VALUES (N'Eigen', N'', N'AUTOM_RECH_GROUP', 1, 0, 0)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, GLOBAL_MODEL) VALUES (N'Standard', N'', N'AUTOM_RECH_GROUP', 1, 1, 0)")
