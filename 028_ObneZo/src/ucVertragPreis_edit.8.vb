@@ -250,12 +250,12 @@ Partial Public Class ucVertragPreis_edit
             bolChange = True
             ' The refresh keeps the focused row by its ID.
             RefreshGrid(CType(CType(gvPreis, DevExpress.XtraGrid.Views.Grid.GridView).GetRowCellValue(CType(gvPreis, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle, "ID"), Integer))
-            ' After a copy, each selected row is found again by its ID. The search starts at the
-            ' handle found last, beginning at 0, so each ID must lie at or below the one before
-            ' it. Splitting on "," leaves a leading space, which CInt ignores.
+            ' After a copy, each selected row is found again by its ID. Each search starts at
+            ' row 0, as the rows may have been selected in any order. Splitting on "," leaves a
+            ' leading space, which CInt ignores.
             If fSerienAnderung.bolCopy Then
                 For i = aintRow.GetLowerBound(0) To aintRow.GetUpperBound(0) Step 1
-                    iHand = CType(gvPreis, DevExpress.XtraGrid.Views.Base.ColumnView).LocateByDisplayText(iHand, CType(gvPreis, DevExpress.XtraGrid.Views.BandedGrid.BandedGridView).Columns("ID"), CStr(CInt(strId.Split(",")(i))))
+                    iHand = CType(gvPreis, DevExpress.XtraGrid.Views.Base.ColumnView).LocateByDisplayText(0, CType(gvPreis, DevExpress.XtraGrid.Views.BandedGrid.BandedGridView).Columns("ID"), CStr(CInt(strId.Split(",")(i))))
                     aintRow(i) = iHand
                 Next
             End If
