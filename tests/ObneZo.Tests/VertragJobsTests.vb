@@ -234,6 +234,27 @@ Public Class VertragJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Vertrag_QuantityLineCopied_UnderADecimalComma_KeepsItsAmountAndArticleText()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, ORDNUNG, BEZEICHNUNG, MENGE, ARTIKEL_BESCHREIBUNG) VALUES (1, 1, N'Fichte', 12.5, N'Abschnitte 4 m')")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            InContract(
+                Sub(f)
+                    Dim dm = M(f, "docMengen")
+                    Doc(dm, True)
+                    M(dm.MaximizedControl, "gvMengen").SelectRow(0)
+                    Click(dm.MaximizedControl, "bbiKopieren")
+                    Doc(dm, False)
+                End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim q = DorlaVex.C_Data.Table("SELECT CAST(MENGE AS FLOAT), ARTIKEL_BESCHREIBUNG FROM VERTRAG_MENGEN WHERE ID_VERTRAG = 1 ORDER BY ORDNUNG")
+        Assert.Equal("12.5|Abschnitte 4 m;12.5|Abschnitte 4 m", String.Join(";", q.Rows.Cast(Of DataRow).Select(Function(r) String.Format(Globalization.CultureInfo.InvariantCulture, "{0}|{1}", r(0), r(1)))))
+    End Sub
+
+    <Fact>
     Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeRaisesThePriceByAPercentage()
         Assert.Equal(88.0, SerialChangeOfAPriceLineOf80(
             Sub(w)
