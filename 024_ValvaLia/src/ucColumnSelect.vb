@@ -524,6 +524,7 @@ Public Class ucColumnSelect
 
         Dim pt As Point = tl.PointToClient(New Point(e.X, e.Y))
         Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = DirectCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
+        If node Is Nothing Then Return
         Dim nodetarget As DevExpress.XtraTreeList.Nodes.TreeListNode = tl.CalcHitInfo(pt).Node
         Dim targetIndex As Integer = tl.GetNodeIndex(nodetarget)
         If nodetarget Is Nothing Then targetIndex = tl.Nodes.Count - 1
@@ -913,6 +914,10 @@ Public Class ucColumnSelect
     ''' </summary>
     Private Sub tlFields_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles tlFields.DragOver
         Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = DirectCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
+        If node Is Nothing Then
+            e.Effect = DragDropEffects.None
+            Return
+        End If
         Dim nodeTree As DevExpress.XtraTreeList.TreeList = node.TreeList
 
         Dim senderName As String = nodeTree.Name
