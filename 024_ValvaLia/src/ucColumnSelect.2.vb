@@ -627,6 +627,7 @@ Public Class ucColumnSelect
         Dim tlPosition As Point = tl.PointToClient(New Point(e.X, e.Y))
 
         Dim sourceTreeList As TreeListNode = e.Data.GetData(GetType(TreeListNode))
+        If sourceTreeList Is Nothing Then Return
         Dim destinationTreeList As TreeListNode = tl.CalcHitInfo(tlPosition).Node
 
         Dim intValueToMoveTreeList As Integer = tl.GetNodeIndex(destinationTreeList)
@@ -677,7 +678,7 @@ Public Class ucColumnSelect
         Dim sourceTreeList As TreeListNode = e.Data.GetData(GetType(TreeListNode))
 
         ' A drop of chosen nodes on the control's own surface removes every selected chosen node.
-        If sourceTreeList.TreeList.Name = Me.tlChoosenFields.Name Then
+        If sourceTreeList IsNot Nothing AndAlso sourceTreeList.TreeList.Name = Me.tlChoosenFields.Name Then
             Dim intCount As Integer
             For intCount = Me.tlChoosenFields.Selection.Count - 1 To 0 Step -1
                 Me.tlChoosenFields.DeleteNode(Me.tlChoosenFields.Selection(intCount))
