@@ -28,6 +28,7 @@ Public Class ucPDF
 
             Dim lDP As New PdfDocumentProcessor
             AddHandler lDP.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
+            RemoveHandler PdfViewer.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
             AddHandler PdfViewer.PasswordRequested, AddressOf PdfDocumentProcessor_PasswordRequested
 
             Dim okay As Boolean = False
@@ -69,8 +70,7 @@ Public Class ucPDF
             e.PasswordString = Password
         End Sub
         Public Sub Save(o As DevExpress.Pdf.PdfSaveOptions)
-            OpenDP()
-            _dp.SaveDocument(PdfName, o)
+            If OpenDP() IsNot Nothing Then _dp.SaveDocument(PdfName, o)
             Close_DP()
         End Sub
         Public Sub Save()
@@ -81,7 +81,7 @@ Public Class ucPDF
         End Sub
 
         Private Sub Close_DP()
-            _dp.CloseDocument()
+            If _dp IsNot Nothing Then _dp.CloseDocument()
             If PdfName = "" Then
                 If objFile IsNot Nothing Then
                     PdfViewer.LoadDocument(New MemoryStream(objFile))
@@ -442,7 +442,7 @@ Public Class ucPDF
             Dim ss As Long = form.Document.FileAttachments(i).Size
             If form.Document.FileAttachments(i).Size = pAttachmnt.Size Then
                 If form.Document.FileAttachments(i).FileName = pAttachmnt.FileName Then
-                    Dim fileName_neu As String = System.IO.Path.GetDirectoryName(IO.Path.GetTempFileName) & "\" & IO.Path.GetFileName(pAttachmnt.FileName)
+                    Dim fileName_neu As String = System.IO.Path.GetDirectoryName(IO.Path.GetTempPath) & "\" & IO.Path.GetFileName(pAttachmnt.FileName)
                     If IO.File.Exists(fileName_neu) Then IO.File.Delete(fileName_neu)
                     Dim ms As New MemoryStream(form.Document.FileAttachments(i).Data)
                     Dim fs As New FileStream(fileName_neu, FileMode.Create, System.IO.FileAccess.Write)
