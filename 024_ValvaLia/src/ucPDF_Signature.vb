@@ -101,20 +101,29 @@ Partial Public Class ucPDF_Signature
             dlg.RestoreDirectory = True
             If dlg.ShowDialog() = DialogResult.OK Then
                 Try
-                    ' A file that loads but has no private key cannot sign and is rejected. Any
-                    ' load failure falls through to the password prompt.
+                    ' A file that loads but has no private key cannot sign and is rejected. A
+                    ' PKCS#12 file that fails to load goes on to the password prompt; any other
+                    ' load failure is reported as it is.
                     Dim cert As X509Certificate2 = X509CertificateLoader.LoadCertificateFromFile(dlg.FileName)
                     If cert.HasPrivateKey Then
                         AddCertificate(cert)
                     Else
                         XtraMessageBox.Show("The certificate must contain a private key.", "Invalid certificate", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                Catch
+                Catch loadError As Exception
+                    Dim isPfx As Boolean = False
+                    Try
+                        isPfx = X509Certificate2.GetCertContentType(dlg.FileName) = X509ContentType.Pfx
+                    Catch
+                    End Try
+                    If Not isPfx Then
+                        XtraMessageBox.Show(loadError.Message, "Invalid certificate", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Return
+                    End If
                     Try
                         Using pwdForm As New F_PDF_Signature_Password(dlg.FileName)
                             If pwdForm.ShowDialog() = DialogResult.OK Then
-                                ' Any failure here is reported as a wrong password, including a file
-                                ' that is not PKCS#12.
+                                ' Any failure here is reported as a wrong password.
                                 Dim cert As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(dlg.FileName, pwdForm.Password)
                                 AddCertificate(cert)
                             End If
