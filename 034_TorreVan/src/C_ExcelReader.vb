@@ -32,9 +32,9 @@ Public Class C_ExcelReader
                         vstr = ""
                         For y As Integer = 0 To lCell.Count - 1
                             rstr = RetValueCell(bookPart, lCell(y))
-                            ' Tabs and CRLFs are replaced so that each row stays on one line with
+                            ' Tabs, CRLFs and line feeds are replaced so that each row stays on one line with
                             ' its columns aligned.
-                            vstr = vstr & IIf(y = 0, "", vbTab) & rstr.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
+                            vstr = vstr & IIf(y = 0, "", vbTab) & rstr.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>").Replace(vbLf, "<ENTER>")
                         Next
                         ExcelStreamWriter.WriteLine(vstr)
                     Next
@@ -90,7 +90,7 @@ Public Class C_ExcelReader
                             For x As Integer = 1 To 24
                                 result = RetValueCell(bookPart, If(x < lCell.Count, lCell(x), Nothing))
                                 ' x is never 0 here, so each written line begins with a tab.
-                                sName = sName & IIf(x = 0, "", vbTab) & result.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
+                                sName = sName & IIf(x = 0, "", vbTab) & result.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>").Replace(vbLf, "<ENTER>")
                             Next
                             ExcelStreamWriter.WriteLine(sName)
                         Next
