@@ -45,9 +45,9 @@ Public Class C_ExcelReader
                     strLine = ""
                     For crange As Integer = 0 To l.Count - 1
                         vCell = RetValueCell(wbPart, l(crange))
-                        ' Tabs and CRLF inside a value are escaped so each row stays one
+                        ' Tabs, CRLF and line feeds inside a value are escaped so each row stays one
                         ' tab-separated line.
-                        strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
+                        strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>").Replace(vbLf, "<ENTER>")
                     Next
                     sw.WriteLine(strLine)
                 Else
@@ -55,7 +55,7 @@ Public Class C_ExcelReader
                         strLine = ""
                         For crange As Integer = 0 To l.Count - 1
                             vCell = RetValueCell(wbPart, l(crange))
-                            strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
+                            strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>").Replace(vbLf, "<ENTER>")
                         Next
                         sw.WriteLine(strLine)
                     End If
@@ -119,7 +119,7 @@ Finish:
                 ' begins with a tab.
                 For crange As Integer = 1 To 24
                     vCell = RetValueCell(wbPart, If(crange < l.Count, l(crange), Nothing))
-                    strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>")
+                    strLine &= IIf(crange = 0, "", vbTab) & vCell.Replace(vbTab, "<TAB>").Replace(vbCrLf, "<ENTER>").Replace(vbLf, "<ENTER>")
                 Next
                 sw.WriteLine(strLine)
             Next
