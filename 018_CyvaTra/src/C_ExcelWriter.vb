@@ -353,6 +353,7 @@ Partial Public Class C_ExcelWriter
 
             'popola le righe
             For LrowCurr = 0 To .Rows.Count - 1
+                If .Rows(LrowCurr).IsNewRow Then Continue For
                 Dim LDataRow As DataRow
                 LDataRow = LDataTable.NewRow
                 For LCurCol = 0 To LDataTable.Columns.Count - 1
