@@ -33,6 +33,7 @@ Public Class C_Docx
     Private documentBody As Body
     Private Actualtable As Table
     Private _TableFontSize As Integer
+    Private _PictureId As UInteger
 
     Private bolDocumentNewFooter As Boolean
     Private bolDocumentNewHeader As Boolean
@@ -157,7 +158,7 @@ Public Class C_Docx
             ' paragraph at the run's font size. Any underline is dropped, so no lone
             ' underlined space is drawn.
             If Trim(tmpTxtText) = "" Then
-                If pText(I).Underline Then pText(I).Underline = UnderlineValues.None
+                If pText(I).Underline <> UnderlineValues.None Then pText(I).Underline = UnderlineValues.None
                 tmpTxtText = ChrW(160) 'wenn kein oder nur Leerzeichen vorhanden, dann ein "no-break space" einsetzen
             Else
                 If tmpTxtText = "m3/f" Then tmpTxtText = "m³/f"
@@ -426,7 +427,7 @@ Public Class C_Docx
         NewPara.Append(New OpenXmlElement() {tmpParagraphProperties})
         NewPara.Append(New OpenXmlElement() {tmpRun})
 
-        documentBody.Append(New OpenXmlElement() {NewPara})
+        BodyAppend(NewPara)
     End Sub
 #End Region
 
@@ -485,7 +486,11 @@ Public Class C_Docx
 
                 mainDocumentPart = document.MainDocumentPart
                 ' documentBody is the element that LineNew, PageBreak and TableSave append to.
-                mainDocumentPart.Document.Append(New OpenXmlElement() {documentBody})
+                If mainDocumentPart.Document.Body Is Nothing Then
+                    mainDocumentPart.Document.Append(New OpenXmlElement() {documentBody})
+                Else
+                    documentBody = mainDocumentPart.Document.Body
+                End If
             Else 'Leeres Dokument erstellen
                 document = WordprocessingDocument.Create(pFileName, WordprocessingDocumentType.Document)
                 mainDocumentPart = document.AddMainDocumentPart()
@@ -713,7 +718,7 @@ Public Class C_Docx
         ' A table can be placed only once: Actualtable already has a parent after this call,
         ' so appending it again here or in a header or footer would throw. Start the next
         ' table with TableNew.
-        documentBody.Append(New OpenXmlElement() {Actualtable})
+        BodyAppend(Actualtable)
     End Sub
 
     Private Sub DocumentNewHeader()
@@ -761,10 +766,25 @@ Public Class C_Docx
         For Each sectPr In mainDocumentPart.Document.Body.Elements(Of SectionProperties)()
             sectPr.RemoveAllChildren(Of FooterReference)()
             sectPr.PrependChild(Of FooterReference)(New FooterReference() With {.Id = footerPartId})
-            sectPr.Append(New OpenXmlElement() {New PageNumberType With {.Start = 1}}) 'Seitennummern beginnen wieder von 1
+            SectionPageNumberRestart(sectPr) 'Seitennummern beginnen wieder von 1
         Next
         Dim tFooter As New Footer
         tFooter.Save(mainDocumentPart.FooterParts.FirstOrDefault())
+    End Sub
+
+    Private Shared Sub SectionPageNumberRestart(pSectPr As SectionProperties)
+        Dim tPageNumberType As PageNumberType = pSectPr.GetFirstChild(Of PageNumberType)()
+        If tPageNumberType Is Nothing Then
+            tPageNumberType = New PageNumberType
+            ' pgNumType comes before these section elements in the schema order.
+            Dim tNext As OpenXmlElement = pSectPr.ChildElements.FirstOrDefault(Function(e) TypeOf e Is Columns OrElse TypeOf e Is FormProtection OrElse TypeOf e Is VerticalTextAlignmentOnPage OrElse TypeOf e Is NoEndnote OrElse TypeOf e Is TitlePage OrElse TypeOf e Is TextDirection OrElse TypeOf e Is BiDi OrElse TypeOf e Is GutterOnRight OrElse TypeOf e Is DocGrid OrElse TypeOf e Is PrinterSettingsReference OrElse TypeOf e Is SectionPropertiesChange)
+            If tNext Is Nothing Then
+                pSectPr.Append(New OpenXmlElement() {tPageNumberType})
+            Else
+                pSectPr.InsertBefore(tPageNumberType, tNext)
+            End If
+        End If
+        tPageNumberType.Start = 1
     End Sub
 
     ''' <summary>
@@ -786,10 +806,12 @@ Public Class C_Docx
 
         ' CantSplit keeps the row on one page. TableHeader repeats the row at the top of each
         ' following page.
-        tmpTableRow.Append(New OpenXmlElement() {New CantSplit})
+        Dim tmpTableRowProperties As New TableRowProperties
+        tmpTableRowProperties.Append(New OpenXmlElement() {New CantSplit})
         If pTableHeader Then
-            tmpTableRow.Append(New OpenXmlElement() {New TableHeader})
+            tmpTableRowProperties.Append(New OpenXmlElement() {New TableHeader})
         End If
+        tmpTableRow.Append(New OpenXmlElement() {tmpTableRowProperties})
 
         ' Bold and KeepNext only reach paragraphs placed directly inside each passed element,
         ' so nested tables stay unchanged. KeepNext is only set where the paragraph already
@@ -825,9 +847,11 @@ Public Class C_Docx
     Sub TableRowRemoveSplit(ByRef pTableRow As TableRow)
         ' The loop runs backwards because removing a child shifts the indexes of the children
         ' after it.
-        For I As Integer = pTableRow.ChildElements.Count - 1 To 0 Step -1
-            If pTableRow.ChildElements(I).GetType.Name = "CantSplit" Then
-                pTableRow.ChildElements(I).Remove()
+        Dim tRowProperties As TableRowProperties = pTableRow.TableRowProperties
+        If tRowProperties Is Nothing Then Exit Sub
+        For I As Integer = tRowProperties.ChildElements.Count - 1 To 0 Step -1
+            If tRowProperties.ChildElements(I).GetType.Name = "CantSplit" Then
+                tRowProperties.ChildElements(I).Remove()
             End If
         Next
     End Sub
@@ -836,7 +860,7 @@ Public Class C_Docx
         ' Applies to the last element of the table, so call it right after the TableAddRow
         ' that added the row. The height is exact, in twips: 0.8 cm gives 454.
         Dim tmpHeight As New TableRowHeight With {.HeightType = HeightRuleValues.Exact, .Val = dxa(pHeightofRowInCm)}
-        Actualtable.LastChild.Append(New OpenXmlElement() {tmpHeight})
+        CType(Actualtable.LastChild, TableRow).TableRowProperties.Append(New OpenXmlElement() {tmpHeight})
     End Sub
 
     Sub WaterMarkAdd(pText As String, pOpacity As String)
@@ -1136,7 +1160,17 @@ Public Class C_Docx
     Sub PageBreak()
         ' The break sits in its own paragraph, so content added afterwards starts on the new
         ' page.
-        documentBody.Append(New OpenXmlElement() {New Paragraph(New OpenXmlElement() {New Run(New OpenXmlElement() {New Break With {.Type = BreakValues.Page}})})})
+        BodyAppend(New Paragraph(New OpenXmlElement() {New Run(New OpenXmlElement() {New Break With {.Type = BreakValues.Page}})}))
+    End Sub
+
+    Private Sub BodyAppend(pElement As OpenXmlElement)
+        ' The body's section properties must stay its last child, so content goes in front of them.
+        Dim tSectPr As SectionProperties = documentBody.Elements(Of SectionProperties)().LastOrDefault()
+        If tSectPr Is Nothing Then
+            documentBody.Append(New OpenXmlElement() {pElement})
+        Else
+            documentBody.InsertBefore(pElement, tSectPr)
+        End If
     End Sub
 
     ''' <summary>
@@ -1195,9 +1229,11 @@ Public Class C_Docx
                             If .ChildElements(J).GetType().Name = "PageSize" Then
                                 With CType(.ChildElements(J), PageSize)
                                     .Orient = PageOrientationValues.Portrait
-                                    Dim tmp As Long = .Height
-                                    .Height = .Width
-                                    .Width = tmp
+                                    If .Width.Value > .Height.Value Then
+                                        Dim tmp As Long = .Height
+                                        .Height = .Width
+                                        .Width = tmp
+                                    End If
                                 End With
                             End If
                         Next
@@ -1483,11 +1519,12 @@ Public Class C_Docx
         Dim tRunProperties As New RunProperties
         tRunProperties.Append(New OpenXmlElement() {New FontSize With {.Val = _TableFontSize * 2}})
 
+        _PictureId += 1UI
         Dim tmpRunSimpleField(0) As OpenXmlElement
         tmpRunSimpleField(0) = New DW.Inline(New OpenXmlElement() {
             New DW.Extent() With {.Cx = pWidth, .Cy = pHeight},
             New DW.EffectExtent() With {.LeftEdge = 0L, .TopEdge = 0L, .RightEdge = 0L, .BottomEdge = 0L},
-            New DW.DocProperties() With {.Id = 1UI, .Name = "Picture1"},
+            New DW.DocProperties() With {.Id = _PictureId, .Name = "Picture1"},
             New DW.NonVisualGraphicFrameDrawingProperties(New OpenXmlElement() {New A.GraphicFrameLocks() With {.NoChangeAspect = True}}),
             New A.Graphic(New OpenXmlElement() {
                 New A.GraphicData(New OpenXmlElement() {
