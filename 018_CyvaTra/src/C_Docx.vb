@@ -23,6 +23,7 @@ Public Class C_Docx
     ''' CreateTableSeiteVon and by CellTextPicture1.
     ''' </summary>
     Dim _TableFontSize As Integer
+    Dim _PictureId As UInteger
 
     #Region "Formatierung aufgrund der Version 1.3.0.0 von OpenXML"
     ''' <summary>
@@ -658,7 +659,7 @@ Public Class C_Docx
         _paragraph.Append(New OpenXmlElement() {_paragraphProperties})
         _paragraph.Append(New OpenXmlElement() {_run})
 
-        documentBody.Append(New OpenXmlElement() {_paragraph})
+        BodyAppend(_paragraph)
 
     End Sub
 
@@ -737,9 +738,14 @@ Public Class C_Docx
 
                 mainDocumentPart = document.MainDocumentPart
 
-                ' documentBody, appended here as the last child of Document, receives all later
-                ' lines and tables. DocumentOpen relies on the body being the last child.
-                mainDocumentPart.Document.Append(New OpenXmlElement() {documentBody})
+                ' documentBody receives all later lines and tables: the template's own body, or a
+                ' new one appended as the last child of Document. DocumentOpen relies on the body
+                ' being the last child.
+                If mainDocumentPart.Document.Body Is Nothing Then
+                    mainDocumentPart.Document.Append(New OpenXmlElement() {documentBody})
+                Else
+                    documentBody = mainDocumentPart.Document.Body
+                End If
 
             Else
 
@@ -758,8 +764,8 @@ Public Class C_Docx
                 Dim sectionProperties As New SectionProperties()
                 sectionProperties.Append(New OpenXmlElement() {pageSizeDefinition})
 
-                ' Document.Body is documentBody here, so the section properties sit at its start
-                ' and later content is appended after them.
+                ' Document.Body is documentBody here. Later content is inserted in front of the
+                ' section properties, which stay the body's last child.
                 document.MainDocumentPart.Document.Body.Append(New OpenXmlElement() {sectionProperties})
 
                 'Document property part
@@ -1028,7 +1034,7 @@ Public Class C_Docx
     ''' each table goes to exactly one place, body, header or footer, once.
     ''' </summary>
     Public Sub TableSave()
-        documentBody.Append(New OpenXmlElement() {Actualtable})
+        BodyAppend(Actualtable)
     End Sub
 
 #Region "Formatierung aufgrund der Version 1.3.0.0 von OpenXML"
@@ -1112,15 +1118,17 @@ Public Class C_Docx
         Dim tr As New TableRow
 
 
-        ' TableRowRemoveSplit looks for CantSplit as a direct child of the row, where it is put
-        ' here.
-        tr.Append(New OpenXmlElement() {New CantSplit})
+        ' CantSplit and TableHeader belong in the row properties, where TableRowRemoveSplit and
+        ' TableLastRowHeight look for them.
+        Dim trp As New TableRowProperties
+        trp.Append(New OpenXmlElement() {New CantSplit})
 
         If TableHeader Then 'Oberbegrunzung hinzufügen (01-08-2019)
 
-            tr.Append(New OpenXmlElement() {New TableHeader})
+            trp.Append(New OpenXmlElement() {New TableHeader})
 
         End If
+        tr.Append(New OpenXmlElement() {trp})
 
         ' Bold requires every run to have RunProperties. KeepNext is set only on paragraphs that
         ' already have ParagraphProperties; cells from CellText have both.
@@ -1176,9 +1184,10 @@ Public Class C_Docx
     Public Shared Sub TableRowRemoveSplit(ByRef tr As TableRow)
 
         ' Walks backwards so removing an element does not shift indexes still to be visited.
-        For e As Integer = tr.ChildElements.Count - 1 To 0 Step -1
-            If tr.ChildElements(e).GetType.Name = "CantSplit" Then
-                tr.ChildElements(e).Remove()
+        If tr.TableRowProperties Is Nothing Then Exit Sub
+        For e As Integer = tr.TableRowProperties.ChildElements.Count - 1 To 0 Step -1
+            If tr.TableRowProperties.ChildElements(e).GetType.Name = "CantSplit" Then
+                tr.TableRowProperties.ChildElements(e).Remove()
             End If
         Next
 
@@ -1186,8 +1195,8 @@ Public Class C_Docx
     End Sub
 
     ''' <summary>
-    ''' Must follow TableAddRow, because LastChild is the most recent row. Before any row exists,
-    ''' LastChild is the TableProperties. Example: 0.5 cm gives 283 twips of exact height.
+    ''' Must follow TableAddRow, because LastChild is the most recent row and the height goes into
+    ''' its row properties. Example: 0.5 cm gives 283 twips of exact height.
     ''' </summary>
     Public Sub TableLastRowHeight(ByVal HeightofRowInCm As Double)
 
@@ -1197,7 +1206,7 @@ Public Class C_Docx
          }
 
         '20-02-2017
-        Actualtable.LastChild.Append(New OpenXmlElement() {tableRowHeight1})
+        CType(Actualtable.LastChild, TableRow).TableRowProperties.Append(New OpenXmlElement() {tableRowHeight1})
 
     End Sub
 
@@ -1640,12 +1649,22 @@ Public Class C_Docx
     End Function
 
     Public Sub PageBreak()
-        documentBody.Append(New OpenXmlElement() {
-                    New Paragraph(
+        BodyAppend(New Paragraph(
                     New Run(
                     New Break() With {.Type = BreakValues.Page})
-                    )
-                    })
+                    ))
+    End Sub
+
+    ''' <summary>
+    ''' The body's section properties must stay its last child, so content goes in front of them.
+    ''' </summary>
+    Private Sub BodyAppend(ByVal element As OpenXmlElement)
+        Dim sectPr As SectionProperties = documentBody.Elements(Of SectionProperties)().LastOrDefault()
+        If sectPr Is Nothing Then
+            documentBody.Append(New OpenXmlElement() {element})
+        Else
+            documentBody.InsertBefore(element, sectPr)
+        End If
     End Sub
 
     ''' <summary>
@@ -1711,8 +1730,8 @@ Public Class C_Docx
     End Sub
 
     ''' <summary>
-    ''' Same unconditional swap as Landscape. Calling it on a portrait page turns the page sideways
-    ''' while Orient says Portrait.
+    ''' Width and height are swapped only when the page is wider than high, so a portrait page
+    ''' stays as it is.
     ''' </summary>
     Public Sub Portrait()
 
@@ -1728,9 +1747,11 @@ Public Class C_Docx
                         Dim pagesize As PageSize = body.ChildElements(sp).ChildElements(ps)
                         pagesize.Orient = PageOrientationValues.Portrait
                         '13-11-2017
-                        Dim Height As Long = pagesize.Height
-                        pagesize.Height = pagesize.Width
-                        pagesize.Width = Height
+                        If pagesize.Width.Value > pagesize.Height.Value Then
+                            Dim Height As Long = pagesize.Height
+                            pagesize.Height = pagesize.Width
+                            pagesize.Width = Height
+                        End If
                     End If
                 Next
                 secprop = Nothing
@@ -2085,11 +2106,12 @@ Public Class C_Docx
                 New FontSize() With {.Val = CStr(_TableFontSize * 2)}
                 })
 
+        _PictureId += 1UI
         Dim _Drawing As New DocumentFormat.OpenXml.Wordprocessing.Drawing(
                         New DW.Inline(
                             New DW.Extent() With {.Cx = width, .Cy = height},
                             New DW.EffectExtent() With {.LeftEdge = 0L, .TopEdge = 0L, .RightEdge = 0L, .BottomEdge = 0L},
-                            New DW.DocProperties() With {.Id = CType(1UI, UInt32Value), .Name = "Picture1"},
+                            New DW.DocProperties() With {.Id = CType(_PictureId, UInt32Value), .Name = "Picture1"},
                             New DW.NonVisualGraphicFrameDrawingProperties(
                               New A.GraphicFrameLocks() With {.NoChangeAspect = True}),
                             New A.Graphic(
