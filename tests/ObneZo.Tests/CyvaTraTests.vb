@@ -84,6 +84,44 @@ Public Class CyvaTraTests
     End Sub
 
     <Fact>
+    Public Sub AbiesCellWithLineBreakStaysOnItsRow()
+        Dim xlsx = TempFile(".xlsx")
+        Dim result = TempFile(".txt")
+        Try
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("ABIES")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("A1", 0UI, "Fichte" & vbLf & "Tanne")
+            writer.FileCell("B1", 0UI, "Blochholz")
+            writer.FileClose()
+
+            CyvaTra.C_ExcelReader.GetSheetvalue(xlsx, result)
+
+            Assert.Equal({"Fichte<ENTER>Tanne" & vbTab & "Blochholz"}, File.ReadAllLines(result))
+        Finally
+            File.Delete(xlsx)
+            File.Delete(result)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DocxContentGoesBeforeTheSectionProperties()
+        Dim docx = TempFile(".docx")
+        Dim msg As String = ""
+        Try
+            Dim doc As New CyvaTra.C_Docx
+            Assert.True(doc.DocumentNew("", docx, msg), msg)
+            doc.LineLeft(10, "Polterliste")
+            doc.PageBreak()
+            Dim body = doc.ObjDocument.MainDocumentPart.Document.Body
+            Assert.IsType(Of DocumentFormat.OpenXml.Wordprocessing.SectionProperties)(body.LastChild)
+            Assert.True(doc.DocumentSave(msg), msg)
+        Finally
+            File.Delete(docx)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DocxVariableParagraphIsReplaced()
         Dim docx = TempFile(".docx")
         Dim msg As String = ""
