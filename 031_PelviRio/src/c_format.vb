@@ -167,6 +167,7 @@ Public Class c_format
 
         Dim bIstSetMode As Boolean = False
         Dim bIstValueMode As Boolean = False
+        Dim bIstQuoted As Boolean = False
 
         'alle buchstaben durchlaufen
         For lintIndexof As Integer = 1 To Strings.Len(pStrSQLbyRef)
@@ -175,7 +176,7 @@ Public Class c_format
             If Strings.Mid(pStrSQLbyRef, lintIndexof, 5) = " SET " Then
                 bIstSetMode = True
             End If
-            If bIstSetMode Then
+            If bIstSetMode And Not bIstQuoted Then
 
                 'wert fuer update-col bereits hier;
                 'zu erkennen am '='
@@ -195,9 +196,13 @@ Public Class c_format
             'Wert fuer update-col erst ab erkennung '='
             If bIstValueMode Then
                 strSET &= Strings.Mid(pStrSQLbyRef, lintIndexof, 1)
+                If Strings.Mid(strSET, 2).Trim = "'" Then bIstQuoted = True
 
                 '=: pruefen, ob der sqlselect schon zu ende isr
-                If (intK = 0 And (Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim = "" _
+                ' A value starting with a quote ends only at a closing quote.
+                If (intK = 0 And (Not bIstQuoted Or Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim = "" Or
+                                  (Strings.Mid(pStrSQLbyRef, lintIndexof, 1) = "'" And Strings.Len(Strings.Mid(strSET, 2).Trim) > 1)) And
+                                 (Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim = "" _
                                   Or
                                   Strings.Mid(Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim, 1, 1) = "," _
                                   Or
@@ -244,6 +249,7 @@ Public Class c_format
                     strSQL = strSQL & " = " & lstrSet & IIf(Mid(Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim, 1, 1) = ",", "", " ")
 
                     bIstValueMode = False
+                    bIstQuoted = False
                     ' After WHERE or FROM, set mode ends, so later '=' signs, as in WHERE
                     ' conditions, are copied as they are.
                     If Strings.Mid(Strings.Mid(pStrSQLbyRef, lintIndexof + 1).Trim.ToUpper, 1, 6) = "WHERE " _
@@ -298,11 +304,11 @@ Public Class c_format
         If IsNumeric(lstrTime(0)) And
             IsNumeric(lstrTime(1)) And
             IsNumeric(lstrTime(2)) Then
-            ' The bounds are inclusive, so 24 and 60 pass. Invalid input returns the bare word
+            ' Hours run to 23, minutes and seconds to 59. Invalid input returns the bare word
             ' NULL, which can go straight into the statement.
-            If lstrTime(0) <= 24 And
-                lstrTime(1) <= 60 And
-                lstrTime(2) <= 60 Then
+            If lstrTime(0) < 24 And
+                lstrTime(1) < 60 And
+                lstrTime(2) < 60 Then
                 ' Each part is padded to two digits. Example: "5" becomes "05". Style 108 is
                 ' hh:mi:ss.
                 rstrSQL = String.Format("CONVERT(datetime, '{0}:{1}:{2}', 108)", Strings.Right("00" & lstrTime(0), 2), Strings.Right("00" & lstrTime(1), 2), Strings.Right("00" & lstrTime(2), 2))
@@ -418,7 +424,7 @@ Public Class c_format
         If IsNumeric(lstrDate(0)) And IsNumeric(lstrDate(1)) And IsNumeric(lstrDate(2)) And
             IsNumeric(lstrTime(0)) And IsNumeric(lstrTime(1)) And IsNumeric(lstrTime(2)) Then
             If lstrDate(0) <= 31 And lstrDate(1) <= 12 And lstrDate(2) <= DateTime.MaxValue.Year And
-                lstrTime(0) <= 24 And lstrTime(1) <= 60 And lstrTime(2) <= 60 Then
+                lstrTime(0) < 24 And lstrTime(1) < 60 And lstrTime(2) < 60 Then
                 rstrSQL = String.Format("CONVERT(datetime, '{0}.{1}.{2} {3}:{4}:{5}', 104)",
                                         Strings.Right("00" & lstrDate(0), 2),
                                         Strings.Right("00" & lstrDate(1), 2),
