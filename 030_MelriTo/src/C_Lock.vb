@@ -35,26 +35,26 @@ Public Class C_Lock
                     'Sperrer
                     Select Case pDbColumn
                         Case "ID_ADR"
-                            lSql = WfpDAL.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR WHERE ID = " & pId))
                         Case "ID_HAB_KOPF"
-                            lSql = WfpDAL.C_Data.Table("SELECT NAME FROM HAB_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NAME FROM HAB_KOPF WHERE ID = " & pId))
                         Case "ID_RECH_KOPF"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & pId))
                         Case "ID_VERTRAG_KOPF"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & pId))
                         Case "ID_BEREITSMELDUNG"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM BEREITSMELDUNG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM BEREITSMELDUNG WHERE ID = " & pId))
                         Case "ID_TRANSPORTAUFTRAG"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM TRANSPORTAUFTRAG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM TRANSPORTAUFTRAG WHERE ID = " & pId))
                         Case "ID_LIEFERSCHEIN"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM LIEFERSCHEIN WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM LIEFERSCHEIN WHERE ID = " & pId))
 
                         Case "ID_ARTIKELVORRAT"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM ARTIKELVORRAT WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM ARTIKELVORRAT WHERE ID = " & pId))
                         Case "ID_ANLIEFERBESTAETIGUNG"
-                            lSql = WfpDAL.C_Data.Table("SELECT NUMMER FROM ANLIEFERBESTAETIGUNG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NUMMER FROM ANLIEFERBESTAETIGUNG WHERE ID = " & pId))
                         Case "ID_SUPPLYCHAIN"
-                            lSql = WfpDAL.C_Data.Table("SELECT NAME FROM SUPPLYCHAIN WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            lSql = FirstCell(WfpDAL.C_Data.Table("SELECT NAME FROM SUPPLYCHAIN WHERE ID = " & pId))
                     End Select
 
                     If lSql = "" Then
@@ -310,6 +310,11 @@ Public Class C_Lock
         End If
     End Sub
 
+    Private Shared Function FirstCell(pTable As Data.DataTable) As String
+        If pTable Is Nothing OrElse pTable.Rows.Count = 0 Then Return ""
+        Return pTable.Rows(0).Item(0).ToString
+    End Function
+
     Public Shared Function IsUserInDB(pIdUsers As Integer) As Boolean
         Return WfpDAL.C_Data.Table($"DECLARE @Table TABLE(SPID INT,Status VARCHAR(MAX),LOGIN VARCHAR(MAX),HostName VARCHAR(MAX),BlkBy VARCHAR(MAX),DBName VARCHAR(MAX),Command VARCHAR(MAX),CPUTime INT,DiskIO INT,LastBatch VARCHAR(MAX),ProgramName VARCHAR(MAX),SPID_1 INT,REQUESTID INT)
 INSERT INTO @Table EXEC sp_who2
@@ -343,7 +348,12 @@ SELECT ProgramName FROM @Table WHERE ProgramName LIKE '{Replace(Application.Prod
     Public Shared Sub LogOut(pIdUsers As Integer)
 
         If Application.ProductName = "WinforstPro NG PHA" Or Application.ProductName = "ObneZoPHA_Actions" Then
-            WfpDAL.C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE MACHINE_NAME = '" & C_SharedData.MachineName & "' AND ID_PROCESS =" & C_SharedData.ID_Process & " AND ID_USERS = " & pIdUsers)
+            If pIdUsers = C_SharedData.ID_User Then
+                WfpDAL.C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE MACHINE_NAME = '" & C_SharedData.MachineName & "' AND ID_PROCESS =" & C_SharedData.ID_Process & " AND ID_USERS = " & pIdUsers)
+            Else
+                ' Another user's stale record locks, taken on any machine or process.
+                WfpDAL.C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE ID_LIZENZ_MODULE IS NULL AND ID_USERS = @ID_USERS", {WfpDAL.C_Data.ParBindInt32("ID_USERS", pIdUsers)})
+            End If
         Else
             WfpDAL.C_Data.ExecuteSQL("wfp_LOCK_USERS_DEL", {WfpDAL.C_Data.ParBindInt32("ID_USERS", pIdUsers),
                                                 WfpDAL.C_Data.ParBindNVarCh("COLUMN", 0, Nothing),
