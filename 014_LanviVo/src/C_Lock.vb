@@ -49,29 +49,29 @@ Public Class C_Lock
                     'LOCK für sich selbst?
                     Select Case pDbColumn
                         Case "ID_ADR"
-                            bez = C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT KURZBEZEICHNUNG FROM ADR WHERE ID = " & pId))
                         Case "ID_HAB_KOPF"
-                            bez = C_Data.Table("SELECT NAME FROM HAB_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NAME FROM HAB_KOPF WHERE ID = " & pId))
                         Case "ID_RECH_KOPF"
-                            bez = C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM RECH_KOPF WHERE ID = " & pId))
                         Case "ID_VERTRAG_KOPF"
-                            bez = C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM VERTRAG_KOPF WHERE ID = " & pId))
                         Case "ID_BEREITSMELDUNG"
-                            bez = C_Data.Table("SELECT NUMMER FROM BEREITSMELDUNG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM BEREITSMELDUNG WHERE ID = " & pId))
                         Case "ID_TRANSPORTAUFTRAG"
-                            bez = C_Data.Table("SELECT NUMMER FROM TRANSPORTAUFTRAG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM TRANSPORTAUFTRAG WHERE ID = " & pId))
                         Case "ID_LIEFERSCHEIN"
-                            bez = C_Data.Table("SELECT NUMMER FROM LIEFERSCHEIN WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM LIEFERSCHEIN WHERE ID = " & pId))
                         Case "ID_ARTIKELVORRAT"
-                            bez = C_Data.Table("SELECT NUMMER FROM ARTIKELVORRAT WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM ARTIKELVORRAT WHERE ID = " & pId))
                         Case "ID_ANLIEFERBESTAETIGUNG"
-                            bez = C_Data.Table("SELECT NUMMER FROM ANLIEFERBESTAETIGUNG WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NUMMER FROM ANLIEFERBESTAETIGUNG WHERE ID = " & pId))
                         Case "ID_SUPPLYCHAIN"
-                            bez = C_Data.Table("SELECT NAME FROM SUPPLYCHAIN WHERE ID = " & pId).Rows(0).Item(0).ToString
+                            bez = FirstCell(C_Data.Table("SELECT NAME FROM SUPPLYCHAIN WHERE ID = " & pId))
                     End Select
-                    ' An empty label means the column is not listed above or the record's label is
-                    ' blank. The lock is refused at once, and later rows are left unchecked. pId
-                    ' must name an existing row, since each label query reads Rows(0).
+                    ' An empty label means the column is not listed above, the record's label is
+                    ' blank or the record was deleted. The lock is refused at once, and later rows
+                    ' are left unchecked.
                     If bez = "" Then
                         If Application.ProductName = "WinforstPro NG PHA" Then
                             If pShowMsg Then
@@ -333,6 +333,11 @@ Public Class C_Lock
         End If
     End Sub
 
+    Private Shared Function FirstCell(pTable As DataTable) As String
+        If pTable Is Nothing OrElse pTable.Rows.Count = 0 Then Return ""
+        Return pTable.Rows(0).Item(0).ToString
+    End Function
+
     ''' <summary>
     ''' A user counts as active only if a session in the current database reports the product name
     ''' without spaces plus the user ID, e.g. "WinforstProNG17" for user 17. Every client connection
@@ -371,13 +376,17 @@ SELECT ProgramName FROM @Table WHERE ProgramName LIKE '{0}' AND DBName='{1}'", R
     End Function
 
     ''' <summary>
-    ''' For PHA products the delete only touches rows that carry this process's machine name and
-    ''' process ID for the given user.
+    ''' For PHA products the delete of the own user only touches rows that carry this process's
+    ''' machine name and process ID; for another, stale user it takes its record locks everywhere.
     ''' </summary>
     Public Shared Sub LogOut(ID_Users As Integer)
 
         If Application.ProductName = "WinforstPro NG PHA" Or Application.ProductName = "ObneZoPHA_Actions" Then
-            C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE MACHINE_NAME = '" & MachineName & "' AND ID_PROCESS =" & ID_Process & " AND ID_USERS = " & ID_Users)
+            If ID_Users = ID_User Then
+                C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE MACHINE_NAME = '" & MachineName & "' AND ID_PROCESS =" & ID_Process & " AND ID_USERS = " & ID_Users)
+            Else
+                C_Data.ExecuteSQL("DELETE FROM LOCK_USERS WHERE ID_LIZENZ_MODULE IS NULL AND ID_USERS = @ID_USERS", C_Data.ParBindInt32("ID_USERS", ID_Users))
+            End If
         Else
             C_Data.ExecuteSQL("wfp_LOCK_USERS_DEL",
                               C_Data.ParBindInt32("ID_USERS", ID_Users),
