@@ -91,8 +91,8 @@ Public Class Layoutmanager
                     End Select
 
                     If .WindowState = FormWindowState.Normal AndAlso (.FormBorderStyle = FormBorderStyle.Sizable Or .FormBorderStyle = FormBorderStyle.SizableToolWindow) Then
-                        .Width = (lFormInfo.Size.Width * Screen.PrimaryScreen.Bounds.Width) / (lFormInfo.PrimaryScreenBounds.Width)
-                        .Height = (lFormInfo.Size.Height * Screen.PrimaryScreen.Bounds.Height) / (lFormInfo.PrimaryScreenBounds.Height)
+                        .Width = (lFormInfo.Size.Width * Screen.PrimaryScreen.Bounds.Width) / (If(lFormInfo.PrimaryScreenBounds.Width <> 0, lFormInfo.PrimaryScreenBounds.Width, Screen.PrimaryScreen.Bounds.Width))
+                        .Height = (lFormInfo.Size.Height * Screen.PrimaryScreen.Bounds.Height) / (If(lFormInfo.PrimaryScreenBounds.Height <> 0, lFormInfo.PrimaryScreenBounds.Height, Screen.PrimaryScreen.Bounds.Height))
                     End If
                     For Each child As ControlStateInfo In lFormInfo.ChildControlInfos
                         Dim blNotInGridControls As Boolean = False
@@ -462,9 +462,9 @@ Public Class Layoutmanager
             With CType(pControlByRef, SplitContainer)
                 If .IsSplitterFixed = False Then
                     If .Orientation = Orientation.Horizontal Then
-                        .SplitterDistance = (CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Height) / (pInfoByRef.PrimaryScreenBounds.Height)
+                        .SplitterDistance = (CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Height) / (If(pInfoByRef.PrimaryScreenBounds.Height <> 0, pInfoByRef.PrimaryScreenBounds.Height, Screen.PrimaryScreen.Bounds.Height))
                     Else
-                        .SplitterDistance = (CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Width) / (pInfoByRef.PrimaryScreenBounds.Width)
+                        .SplitterDistance = (CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Width) / (If(pInfoByRef.PrimaryScreenBounds.Width <> 0, pInfoByRef.PrimaryScreenBounds.Width, Screen.PrimaryScreen.Bounds.Width))
                     End If
                 End If
             End With
@@ -845,10 +845,12 @@ Public Class Layoutmanager
     Public Sub ExportStandardToXML(ByVal pExportDir As String)
         Dim dataTable As DataTable = Table("Select VALUE_OBJECT from POSITION_DEFAULT")
         For Row As Integer = 0 To dataTable.Rows.Count - 1
-            Dim lbData As Byte() = CType(dataTable.Rows(Row)(0), Byte())
-            Dim lFormInfo As FormStateInfo = DeserializeByteArrayToForm(lbData)
-            ExportFormStateInfoToXML($"{pExportDir}/{lFormInfo.UniqueName}.xml",
-                                     lFormInfo)
+            Dim lbData As Byte() = TryCast(dataTable.Rows(Row)(0), Byte())
+            Dim lFormInfo As FormStateInfo = If(IsNothing(lbData), Nothing, DeserializeByteArrayToForm(lbData))
+            If lFormInfo IsNot Nothing Then
+                ExportFormStateInfoToXML($"{pExportDir}/{lFormInfo.UniqueName}.xml",
+                                         lFormInfo)
+            End If
         Next
         dataTable = Nothing
     End Sub
