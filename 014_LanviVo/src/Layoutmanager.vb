@@ -494,10 +494,10 @@ Public Class Layoutmanager
 				' Position des Splitters ist fest, also auch nicht ændern
 				If sContainer.Orientation = Orientation.Horizontal Then
 					' Horizontaler Split, die y-Koordinate wurde als prozentualer Abstand berechnet
-					sContainer.SplitterDistance = CInt((CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Height) / pInfoByRef.PrimaryScreenBounds.Height)
+					sContainer.SplitterDistance = CInt((CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Height) / If(pInfoByRef.PrimaryScreenBounds.Height <> 0, pInfoByRef.PrimaryScreenBounds.Height, Screen.PrimaryScreen.Bounds.Height))
 				Else
 					' Ansonsten vertikaler Split
-					sContainer.SplitterDistance = CInt((CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Width) / pInfoByRef.PrimaryScreenBounds.Width)
+					sContainer.SplitterDistance = CInt((CType(pInfoByRef, SplitterContainerStateInfo).Distance * Screen.PrimaryScreen.Bounds.Width) / If(pInfoByRef.PrimaryScreenBounds.Width <> 0, pInfoByRef.PrimaryScreenBounds.Width, Screen.PrimaryScreen.Bounds.Width))
 				End If
 			End If
 
@@ -888,11 +888,11 @@ Public Class Layoutmanager
 		Dim myTable As DataTable = C_Data.Table("Select VALUE_OBJECT from POSITION_DEFAULT")
 		Dim info As FormStateInfo
 		For i = 0 To myTable.Rows.Count - 1
-			Dim formStateAsByteArray As Byte() = CType(myTable.Rows(i)(0), Byte())
-			info = DeserializeByteArrayToForm(formStateAsByteArray)
+			Dim formStateAsByteArray As Byte() = TryCast(myTable.Rows(i)(0), Byte())
+			info = If(IsNothing(formStateAsByteArray), Nothing, DeserializeByteArrayToForm(formStateAsByteArray))
 			' The file name comes from UniqueName, so defaults with the same name overwrite each
-			' other's file. A row that fails to deserialize throws here.
-			ExportFormStateInfoToXML(String.Format("{0}/{1}.xml", pExportDir, info.UniqueName), info)
+			' other's file. A row that is empty or fails to deserialize is skipped.
+			If info IsNot Nothing Then ExportFormStateInfoToXML(String.Format("{0}/{1}.xml", pExportDir, info.UniqueName), info)
 
 		Next i
 		myTable = Nothing
