@@ -37,6 +37,13 @@ Public Class CalbeTraTests
     End Sub
 
     <Fact>
+    Public Sub PasswordHasher_LongPasswordOnLegacyHash()
+        Dim lStored As String = c_cryption.encryptPassword("anna", "Douglasie#Fichte2026")
+        Assert.True(C_PasswordHasher.CheckPassword("anna", "Douglasie#Fichte2026", lStored, 1).IsValid)
+        Assert.False(C_PasswordHasher.CheckPassword("anna", "Douglasie#Fichte2026!", lStored, 1).IsValid)
+    End Sub
+
+    <Fact>
     Public Sub PasswordValidator_Rules()
         Dim lValidator As New C_PasswordValidator(New C_PasswordValidator.PasswordConfig())
         Assert.True(lValidator.Validate("Fichte#42").IsValid)
