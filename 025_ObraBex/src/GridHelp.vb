@@ -135,6 +135,7 @@ Public Class GridHelp
 
         Me.gvHelp.Columns.Clear()
         gcHelp.DataSource = Me._dt
+        gcHelp.ForceInitialize()
 
         'ZOOM
         Dim fontSize As Single = 8.25
@@ -260,6 +261,7 @@ Public Class GridHelp
                 End If
             Next
         Else
+            _ValuePressOk = False
             _ValueID = ""
             _Value = ""
             _ValueLong = ""
@@ -399,8 +401,8 @@ Public Class GridHelp
             End If
         Else
             ' On hiding, the current layout is captured so the caller can read ValueModel once Run
-            ' has returned.
-            _ModelValue = Model()
+            ' has returned, unless a reset was chosen.
+            If _ModelValue <> "DELETE" Then _ModelValue = Model()
         End If
     End Sub
     Private Function IsFormOnScreen(form As Form) As Boolean
