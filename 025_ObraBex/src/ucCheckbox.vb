@@ -270,7 +270,7 @@ Public Class ucCheckbox
         If Not _ValueNoCaption Then
             ucControls.SetRequiredFontStyle(lbHeader, False)
         End If
-        cbValue.Properties.CheckStyle = CType(-2, CheckStyles)
+        cbValue.Properties.CheckStyle = CheckStyles.Standard
         cbValue.Properties.PictureChecked = Nothing
         cbValue.Properties.PictureChecked = Nothing
         ' Setting Width and Height raises Resize; this flag keeps ucCheckbox_Resize from calling
