@@ -686,6 +686,7 @@ Partial Public Class ucHelp
         ' Captures the ID, the editor's previous edit value and the long text before any lookup
         ' changes them. A cancel restores exactly these values.
         Dim ea As ValueEventArgs = New ValueEventArgs(ValueID, CStr(txtValue.OldEditValue), txtValueLong.Text)
+        Dim oldValueID As String = ea.oldValueID
         Select Case Action
             Case "FILLBYID"
                 ok = True
@@ -897,7 +898,7 @@ Partial Public Class ucHelp
             End If
             ' A ValueChanging cancel restores ID, text and long text.
             If ea.Cancel Then
-                ValueID = ea.oldValueID
+                ValueID = oldValueID
                 Value = ea.oldValue
                 ValueLong = ea.oldValueLong
             Else
@@ -908,7 +909,7 @@ Partial Public Class ucHelp
                 ' restored then; the typed text stays.
                 ok = Not (_ValueCancel)
                 If Not ok Then
-                    ValueID = ea.oldValueID
+                    ValueID = oldValueID
                     ValueLong = ea.oldValueLong
                 End If
             End If
