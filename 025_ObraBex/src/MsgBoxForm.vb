@@ -121,11 +121,13 @@ Public Class MsgBoxForm
     End Function
 
     Private Sub MsgBoxForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' If the form closes without a button, YesNo returns 7 (No) and every other type returns 1
-        ' (OK).
+        ' If the form closes without a button, YesNo returns 7 (No), YesNoCancel returns 2 (Cancel)
+        ' and every other type returns 1 (OK).
         If _retAction = 0 Then
             If _Typ = MsgBoxTyp.Sicher Then
                 _retAction = 7  'Nein
+            ElseIf _Typ = MsgBoxTyp.SicherAbrech Then
+                _retAction = 2  'Abbrechen
             Else
                 _retAction = 1  'OK
             End If
