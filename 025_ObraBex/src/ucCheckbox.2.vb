@@ -391,7 +391,7 @@ Partial Public Class ucCheckbox
     Private Sub SetSizeValue()
 
         If Not _ValueNoCaption Then ucControls.SetRequiredFontStyle(lbHeader, False)
-        cbValue.Properties.CheckStyle = -2
+        cbValue.Properties.CheckStyle = CheckStyles.Standard
         cbValue.Properties.PictureChecked = Nothing
         cbValue.Properties.PictureChecked = Nothing
         ' The guard stops the Resize handler from running this layout again while Width and Height
