@@ -9,6 +9,9 @@ namespace DevExpress.XtraEditors.DXErrorProvider
     public class DXErrorProvider : ErrorProvider
     {
         readonly System.Collections.Generic.List<Control> marked = new System.Collections.Generic.List<Control>();
+        public DXErrorProvider() { }
+        /// <summary>Adds the provider to the container, which disposes it with its owner.</summary>
+        public DXErrorProvider(IContainer container) : base(container) { }
         /// <summary>Marks the control; the error type is shown only through the text (one icon for all).</summary>
         public void SetError(Control control, string errorText, ErrorType errorType)
         {
