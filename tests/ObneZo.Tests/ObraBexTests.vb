@@ -98,6 +98,14 @@ Public Class ObraBexTests
     End Sub
 
     <Fact>
+    Public Sub MsgBoxForm_YesNoCancelClosedWithoutAButton_AnswersCancel()
+        Using f As New MsgBoxForm("Ja", "Nein", "OK", "Abbrechen")
+            AddHandler f.Shown, Sub() f.BeginInvoke(New Action(Sub() f.Close()))
+            Assert.Equal(MsgBoxResult.Cancel, f.Action("Änderungen speichern?", MsgBoxForm.MsgBoxTyp.SicherAbrech, "Frage"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HelpFields_FillById_FindTheRowOfATextId()
         Dim dt As New DataTable()
         dt.Columns.Add("NUMMER", GetType(String))
