@@ -66,6 +66,8 @@ Partial Public Class F_BM_Map
         Dim ms As New IO.MemoryStream
         MapImage.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         Dim BlobData As Byte() = ms.ToArray()
+        ms.Dispose()
+        MapImage.Dispose()
         Dim params() As Microsoft.Data.SqlClient.SqlParameter = {C_Data.ParBindVarBinary("@DOKUMENT_FILE", BlobData),
                                                                  C_Data.ParBindInt32("@ID_USERS", C_SharedData.ID_User),
                                                                  C_Data.ParBindInt32("@ID", If(xtcData.SelectedTabPage Is xtpDetail, IdPolter, IdBM_Kopf))}
