@@ -39,4 +39,19 @@ Public Class ObneZoRechTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Kunde_WithoutAnAddressInTheInvoicesAcl_ShowsNoCompany()
+        ' No ACL level has an address: the customer is not taken for the company.
+        Dim idKunde = NewId("INSERT INTO ADR (NUMMER, VORNAME, NAME) VALUES ('12345', 'Anna', 'Berger')")
+        Dim idAcl = NewId("INSERT INTO ACL (KURZ, ACL, UNZULASSIG) VALUES ('SUED', 'Sued', 0)")
+        Dim idRech = NewId("INSERT INTO RECH_KOPF (ID_ACL, ID_ADR_KU) VALUES (" & idAcl & ", " & idKunde & ")")
+
+        Using uc As New Global.ObneZo.ucKunde()
+            uc.Run(idRech, "RECH_KOPF")
+
+            Dim label = uc.GetType().GetProperty("lcHtmlInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(uc)
+            Assert.StartsWith("<br><b>12345<br>Anna Berger", CType(label, DevExpress.XtraEditors.LabelControl).Text)
+        End Using
+    End Sub
+
 End Class
