@@ -279,6 +279,28 @@ Public Class HabJobs3Tests
     End Sub
 
     <Fact>
+    Public Sub TimberEntryForm_WithoutTheMapOption_ShowsThePileEditorAndHidesTheMap()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO POLTER (NUMMER, ID_HAB_KOPF) VALUES (N'P1', 1)")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the piles' map control
+        ' MAP_ALLOW is not set; F_HAB opened modal, its piles' page.
+        Dim shown As String = ""
+        Dim failure = InMain(Of Global.ObneZo.F_HAB)(Sub(main)
+                                                         Using fHab As New Global.ObneZo.F_HAB
+                                                             fHab.RunModal(1, False)
+                                                         End Using
+                                                     End Sub,
+                                                     Sub(f)
+                                                         Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcHAB")
+                                                         xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPolterdaten")
+                                                         Dim piles = Field(Of Object)(f, "ucTabPolter")
+                                                         shown = Field(Of Control)(piles, "objControls").Visible & " " & Field(Of Control)(piles, "objMap").Visible
+                                                     End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("True False", shown)
+    End Sub
+
+    <Fact>
     Public Sub InvoiceData_OfTheList_OpenedFromItsHeaderPage_ShowsItsEntry()
         For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, UNZULASSIG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0)",
                        "INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
