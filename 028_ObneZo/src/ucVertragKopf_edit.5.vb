@@ -428,18 +428,13 @@ Partial Public Class ucVertragKopf_edit
         Dim sql As String = ""
         Dim id As Integer = 0
 
-        ' Without a nation the SQL below would be invalid, so the picker reports an empty choice.
-        If uchNationenES.ValueID = "" Then
-            C_MssgBox.ucMssgBox("Die Auswahl enthält keine Werte.$", ucMssgBoxTyp.Information, "", "")
-            Exit Sub
-        End If
-
         sql = " SELECT TSP_PLZ_ORT.ID ,TSP_PLZ_ORT.ORT AS '" & uctORTES.ValueCaption & "' " &
                   " FROM TSP_PLZ_ORT " &
                   " WHERE TSP_PLZ_ORT.ID_T_NATIONEN =" & uchNationenES.ValueID & " AND TSP_PLZ_ORT.PLZ='" & Replace(uctPLZES.Value, "'", "''") & "' ORDER BY TSP_PLZ_ORT.ORT"
 
-        ' An empty selection is reported before the picker is opened.
-        If C_Data.Table(sql).Rows.Count = 0 Then
+        ' An empty selection is reported before the picker is opened. A missing nation counts as an
+        ' empty choice, and the SQL, which would be invalid without one, is not run.
+        If uchNationenES.ValueID = "" OrElse C_Data.Table(sql).Rows.Count = 0 Then
             C_MssgBox.ucMssgBox("Die Auswahl enthält keine Werte.$", ucMssgBoxTyp.Information, "", "")
             Exit Sub
         End If
