@@ -125,29 +125,20 @@ Public Class ucRTFRLP
     End Sub
 
     ''' <summary>
-    ''' Each If sets font1 only for its own combination of the two buttons, so the style follows both
-    ''' buttons. The size always comes from the combo text.
+    ''' The style follows both buttons: each checked button adds Bold or Italic, so both checked
+    ''' gives Bold Or Italic and neither gives Regular. The size always comes from the combo text.
     ''' </summary>
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tscb_FontSize.SelectedIndexChanged
         If richTextBox.SelectionFont Is Nothing Then Exit Sub
 
-        If (tsb_Bold.CheckState = CheckState.Checked And tsb_Italic.CheckState = CheckState.Unchecked) Then
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Bold)
-        Else
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Regular)
+        Dim st As FontStyle = FontStyle.Regular
+        If tsb_Bold.CheckState = CheckState.Checked Then
+            st = st Or FontStyle.Bold
         End If
-
-        If (tsb_Italic.CheckState = CheckState.Checked And tsb_Bold.CheckState = CheckState.Unchecked) Then
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Italic)
-        ElseIf tsb_Bold.CheckState = CheckState.Unchecked Then
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Regular)
+        If tsb_Italic.CheckState = CheckState.Checked Then
+            st = st Or FontStyle.Italic
         End If
-
-        If tsb_Italic.CheckState = CheckState.Checked And tsb_Bold.CheckState = CheckState.Checked Then
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Bold Or FontStyle.Italic)
-        ElseIf tsb_Bold.CheckState = CheckState.Unchecked And tsb_Italic.CheckState = CheckState.Unchecked Then
-            font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), FontStyle.Regular)
-        End If
+        font1 = New Font(richTextBox.SelectionFont.Name, UInt32.Parse(tscb_FontSize.Text), st)
 
         Me.richTextBox.SelectionFont = font1
 
