@@ -130,6 +130,8 @@ Public Class ucWeekPlan
     End Sub
     Public Class C_WeekPlanDraw
 
+        ' One font serves every item on every paint.
+        Private Shared ReadOnly ItemFont As New Font("Segoe UI", 10)
 
         ''' <summary>
         ''' Tag is read first as eight hex digits in alpha, red, green, blue order; anything shorter
@@ -148,10 +150,10 @@ Public Class ucWeekPlan
             Catch ex As Exception
                 c = Color.FromName(e.Item.tag)
             End Try
-            Using brush As Brush = New SolidBrush(c), fnt As New Font("Segoe UI", 10)
+            Using brush As Brush = New SolidBrush(c)
                 Dim rect As Rectangle = e.Bounds
                 e.Cache.FillRectangle(brush, rect)
-                e.Cache.DrawString(e.Item.ToString(), fnt, Brushes.Black, rect)
+                e.Cache.DrawString(e.Item.ToString(), ItemFont, Brushes.Black, rect)
             End Using
             ' Marking the draw as handled stops the list box from painting the default item over
             ' this fill and text.
