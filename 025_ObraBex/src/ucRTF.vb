@@ -498,10 +498,6 @@ Partial Public Class ucRTF
                 End If
             Case Chr(24)
                 If _ValueLock Or Not _ValueEnabled Then e.Handled = True
-            ' A paste keystroke filters the clipboard through IsCorrect, as the context-menu paste
-            ' does.
-            Case Chr(22)
-                If _ValueLock Or Not _ValueEnabled Then e.Handled = True Else e.Handled = Not IsCorrect(e.KeyChar)
             Case Chr(3)
             Case Else
                 If _ValueLock Or Not _ValueEnabled Then
