@@ -395,17 +395,18 @@ Partial Public Class ucVertragMengen_edit
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Buttons that act on a line need a focused row with a non-null ID. With an empty grid or
         ' no data row they stay disabled.
-        bbiBearbeiten.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        Dim bolRowHasID As Boolean = IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiBearbeiten.Enabled = Not bolReadOnly And pValue And bolRowHasID
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue
-        bbiLoschen.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
-        bbiKopieren.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
-        bbiUp.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
-        bbiDown.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiLoschen.Enabled = Not bolReadOnly And pValue And bolRowHasID
+        bbiKopieren.Enabled = Not bolReadOnly And pValue And bolRowHasID
+        bbiUp.Enabled = Not bolReadOnly And pValue And bolRowHasID
+        bbiDown.Enabled = Not bolReadOnly And pValue And bolRowHasID
 
-        bbiSerienAnderung.Enabled = Not bolReadOnly And pValue And IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        bbiSerienAnderung.Enabled = Not bolReadOnly And pValue And bolRowHasID
         ' The selection button stays usable while editing, or when a saved line is focused.
-        sbSelektion.Enabled = Not pValue Or IsDBNull(If(gvMengen.GetRowCellValue(gvMengen.FocusedRowHandle, "ID"), DBNull.Value)) = False
+        sbSelektion.Enabled = Not pValue Or bolRowHasID
 
         bbiClose.Enabled = pValue
         bbiWeiter.Enabled = pValue

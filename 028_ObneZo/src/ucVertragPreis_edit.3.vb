@@ -293,19 +293,21 @@ Partial Public Class ucVertragPreis_edit
         JalviVia.C_Layout.EnabledGroupBoxDX(Not pValue, Me.gcMain)
         bbiNeu.Enabled = Not bolReadOnly And pValue
         ' Row-bound actions need a focused row whose ID is not DBNull.
-        bbiBearbeiten.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        Dim lId As Object = gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID")
+        Dim bolRowHasID As Boolean = lId IsNot Nothing AndAlso Not IsDBNull(lId)
+        bbiBearbeiten.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
         bbiSpeichern.Enabled = Not pValue
         bbiAbbrechen.Enabled = Not pValue
-        bbiLoschen.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
-        bbiKopieren.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
-        bbiUp.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
-        bbiDown.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
-        btsiEdit.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
-        bbiSerienAnderung.Enabled = ((Not bolReadOnly) And pValue And FocusedRowHasID())
+        bbiLoschen.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
+        bbiKopieren.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
+        bbiUp.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
+        bbiDown.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
+        btsiEdit.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
+        bbiSerienAnderung.Enabled = ((Not bolReadOnly) And pValue And bolRowHasID)
 
         ' In edit mode the selection button is always usable; in view mode only on a row with an
         ' ID.
-        sbSelektion.Enabled = (Not pValue Or FocusedRowHasID())
+        sbSelektion.Enabled = (Not pValue Or bolRowHasID)
 
         With gvPreis
             If gvPreis.IsFindPanelVisible Then
@@ -373,11 +375,6 @@ Partial Public Class ucVertragPreis_edit
             pValue = Replace(pValue, " ,", ",")
         Loop
         StrIns = pValue
-    End Function
-
-    Private Function FocusedRowHasID() As Boolean
-        Dim lId As Object = gvPreis.GetRowCellValue(gvPreis.FocusedRowHandle, "ID")
-        Return lId IsNot Nothing AndAlso Not IsDBNull(lId)
     End Function
 
 End Class
