@@ -598,10 +598,9 @@ Public Class ucDate
         End If
 
         '... Font
-        Dim fontLong As New Drawing.Font(txtValue.Font.Name, 10.725 * (1 + (_ValueZoom - 100) / 100))
-        Me.txtValueLong.Font = fontLong
-        Dim fontHeader As New Drawing.Font(txtValue.Font.Name, 8.25 * (1 + ((1.3) * (_ValueZoom - 100) / 100)))
-        Me.lbHeader.Font = fontHeader
+        ' Caption size grows by 1.3 per zoom step. SetFontValue gives the caption and the detail
+        ' label their fonts in this size.
+        Dim sngHeaderSize As Single = CSng(8.25 * (1 + ((1.3) * (_ValueZoom - 100) / 100)))
         ' At zoom 100 the calendar font stays 8.25; any other zoom triples it, e.g. zoom 120 gives
         ' 8.25 × 1.2 × 3 = 29.7.
         Dim fontDropdown As New Drawing.Font(txtValue.Font.Name, (8.25 * _ValueZoom / 100) * IIf(_ValueZoom = 100, 1, 3))
@@ -633,15 +632,13 @@ Public Class ucDate
 
         ' The four caption styles are rebuilt only when the caption size changes; SetFontValue
         ' assigns them, so a layout pass must run first.
-        If font_Regular Is Nothing OrElse Not font_Regular.Size = lbHeader.Font.Size Then
-            font_Regular = New System.Drawing.Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, Drawing.FontStyle.Regular)
-            font_Bold = New System.Drawing.Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, Drawing.FontStyle.Bold)
-            font_Bold_underline = New System.Drawing.Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, Drawing.FontStyle.Bold Or Drawing.FontStyle.Underline)
-            font_Underline = New System.Drawing.Font(lbHeader.Font.FontFamily, lbHeader.Font.Size, Drawing.FontStyle.Underline)
+        If font_Regular Is Nothing OrElse Not font_Regular.Size = sngHeaderSize Then
+            font_Regular = New System.Drawing.Font(txtValue.Font.Name, sngHeaderSize, Drawing.FontStyle.Regular)
+            font_Bold = New System.Drawing.Font(txtValue.Font.Name, sngHeaderSize, Drawing.FontStyle.Bold)
+            font_Bold_underline = New System.Drawing.Font(txtValue.Font.Name, sngHeaderSize, Drawing.FontStyle.Bold Or Drawing.FontStyle.Underline)
+            font_Underline = New System.Drawing.Font(txtValue.Font.Name, sngHeaderSize, Drawing.FontStyle.Underline)
         End If
         SetFontValue()
-        fontLong.Dispose()
-        fontHeader.Dispose()
         If fontOldValue IsNot Nothing Then fontOldValue.Dispose()
         If fontOldDropdown IsNot Nothing Then fontOldDropdown.Dispose()
     End Sub
