@@ -277,15 +277,6 @@ Partial Public Class F_Rech_AutomAbrech
 
             Next
 
-            If bolAngelegt Then
-                WaitCursor.Show(Me)
-                refreshTreeview(idKatAdr)
-                RefreshGrid()
-                bolChange = True
-                WaitCursor.Close()
-                BringToFront()
-            End If
-
         Else
 
             '#### Neu Anlegen
@@ -302,17 +293,17 @@ Partial Public Class F_Rech_AutomAbrech
                     End If
                 End If
             End If
+        End If
 
-            If bolAngelegt Then
-                WaitCursor.Show(Me)
-                ' The recipients are reloaded because BOLD can change once items are invoiced. The
-                ' created recipient is refocused.
-                refreshTreeview(idKatAdr)
-                RefreshGrid()
-                bolChange = True
-                WaitCursor.Close()
-                BringToFront()
-            End If
+        If bolAngelegt Then
+            WaitCursor.Show(Me)
+            ' The recipients are reloaded because BOLD can change once items are invoiced. The
+            ' recipient in idKatAdr (with several rows, the last selected one) is refocused.
+            refreshTreeview(idKatAdr)
+            RefreshGrid()
+            bolChange = True
+            WaitCursor.Close()
+            BringToFront()
         End If
 
     End Sub
