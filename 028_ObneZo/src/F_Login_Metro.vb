@@ -94,8 +94,8 @@ Public Class F_Login_Metro
             ID_User = CInt(arg.Substring(0, arg.IndexOf(", ")))
             ID_ACL = CInt(arg.Substring(arg.IndexOf(", ") + 1))
 
-            Dim dtArg As DataTable = C_Data.Table("SELECT KURZ FROM USERS WHERE UNZULASSIG = 0 AND ID = @ID", {C_Data.ParBindInt32("@ID", ID_User)})
-            If dtArg.Rows.Count = 1 AndAlso UserInWindows <> "" AndAlso UCase(dtArg.Rows(0)("KURZ").ToString) = UCase(UserInWindows) Then
+            Dim rowsArg As DataRow() = dt.Select("ID = " & ID_User)
+            If rowsArg.Length = 1 AndAlso UserInWindows <> "" AndAlso UCase(rowsArg(0)("KURZ").ToString) = UCase(UserInWindows) Then
                 bolRun = C_Login.AfterLoginUser(True, False)
             End If
             If bolRun = False Then
