@@ -341,20 +341,16 @@ Partial Public Class F_Main_Ribb
     Dim all() As String
 
     Select Case e.ClickedItem.Name
-      Case "COPY"
+      Case "COPY", "MOVE"
         sAll = e.ClickedItem.Tag.ToString
         For Each sPair As String In sAll.Split(vbLf)
           all = sPair.Split(vbTab)
           If System.IO.File.Exists(all(1)) Then System.IO.File.Delete(all(1))
-          System.IO.File.Copy(all(0), all(1))
-        Next
-        Call RefreshListView("")
-      Case "MOVE"
-        sAll = e.ClickedItem.Tag.ToString
-        For Each sPair As String In sAll.Split(vbLf)
-          all = sPair.Split(vbTab)
-          If System.IO.File.Exists(all(1)) Then System.IO.File.Delete(all(1))
-          System.IO.File.Move(all(0), all(1))
+          If e.ClickedItem.Name = "MOVE" Then
+            System.IO.File.Move(all(0), all(1))
+          Else
+            System.IO.File.Copy(all(0), all(1))
+          End If
         Next
         Call RefreshListView("")
     End Select
