@@ -391,7 +391,7 @@ Partial Public Class F_Main_Ribb
         ' Assigning replaces the previous dropdown, which is then released with its items.
         Dim oldPm As PopupMenu = TryCast(bbiBearbeitenQuick.DropDownControl, PopupMenu)
         bbiBearbeitenQuick.DropDownControl = lpm
-        If oldPm IsNot Nothing AndAlso oldPm IsNot lpm Then
+        If oldPm IsNot Nothing Then
             CalneRio.C_Menu.DisposeItems(oldPm.ItemLinks, AddressOf bbiBearbeitenQuick_ItemClick)
             oldPm.Dispose()
         End If
