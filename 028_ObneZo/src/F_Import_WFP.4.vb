@@ -85,13 +85,6 @@ Partial Public Class F_Import_WFP
 
 
                 If gvImpFile.GetRowCellValue(gvImpFile.GetRowHandle(i), "ID_HAB_KOPF").ToString = "" Then
-                    ' Returning here imports nothing. Lists already deleted for earlier rows in
-                    ' this pass stay deleted.
-                    If Len(strZiel) > 50 Then
-                        C_MssgBox.Meldung("FE-GL-35{" & gvImpFile.Columns("ZIEL").Caption & ": " & strZiel & " max.50 Zeichen}$", ucMssgBoxTyp.Severe, "", "")
-                        Return
-                    End If
-
                     ' ISRECH counts HAB rows of the list that are linked to an invoice. Only
                     ' exactly one match enters the branch below. Zero or several matches go to the
                     ' Else branch.
