@@ -19,10 +19,6 @@ Public Class F_KleinKunde_Auswahl
     '-------------------------------------------------------------
     Private IdKleinKundeVermByRef As Integer
     ''' <summary>
-    ''' KLEINKUNDE row that matched the entered values when the dialog opened; 0 when none matched.
-    ''' </summary>
-    Private IdKleinKunde As Integer
-    ''' <summary>
     ''' True only after Savedata succeeded; Run returns it.
     ''' </summary>
     Private bolRun As Boolean
@@ -79,14 +75,6 @@ Public Class F_KleinKunde_Auswahl
         ucKK.uctUID_Nr.Value = objQ01.Rows(0).Item("UID_NUMMER").ToString
         objQ01.Dispose()
         objQ01 = Nothing
-        '
-        If IdKleinKundeVermByRef = 0 Then
-            IdKleinKunde = 0
-        Else
-            ' This is the only place IdKleinKunde is set. A later copy to KLEINKUNDE always adds a
-            ' new row and does not write to this ID.
-            IdKleinKunde = Find_KK()
-        End If
         '
         ' ---- Gruppenbox Steuerung - Start ----
         Call JalviVia.C_Layout.EnabledGroupBoxDX(Not bolReadOnly, ucKK.gcMain)
