@@ -234,9 +234,9 @@ Partial Public Class F_HAB_Mantel
                 SplashScreenManager.CloseForm(False)
                 End Try
             End If
-            ' Series mode always ends after a save, whether or not any row was updated.
+            ' Series mode always ends after a save, whether or not any row was updated. The box is
+            ' checked here, so unchecking it runs bciSerien_CheckedChanged, which leaves series mode.
             bciSerien.Checked = False
-            EnableSerien(False)
         End If
 
         ' In series mode ID holds the last selected row's ID, or 0 if no row was selected.
