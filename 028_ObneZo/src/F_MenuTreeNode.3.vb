@@ -305,8 +305,8 @@ Partial Public Class F_MenuTreeNode
 
         If ofdImage.ShowDialog = DialogResult.OK Then
             uctImageTile.Value = ofdImage.FileName
-            Dim fs As New IO.MemoryStream(IO.File.ReadAllBytes(uctImageTile.Value))
-            Dim imgBild1 As Image = Image.FromStream(fs)
+            Using fs As New IO.MemoryStream(IO.File.ReadAllBytes(uctImageTile.Value))
+            Using imgBild1 As Image = Image.FromStream(fs)
             ' Tile pictures must be exactly 128 by 128 pixels. Anything else is rejected and the
             ' tile is cleared.
             If imgBild1.Width <> 128 Or imgBild1.Height <> 128 Then
@@ -323,7 +323,8 @@ Partial Public Class F_MenuTreeNode
             ' RawFormat keeps the file's original encoding in the stored bytes.
             Dim ImgBer As Byte() = DevExpress.XtraEditors.Controls.ByteImageConverter.ToByteArray(imgBild1, imgBild1.RawFormat)
             peImgTile.EditValue = ImgBer
-            fs.Close()
+            End Using
+            End Using
         End If
     End Sub
 
