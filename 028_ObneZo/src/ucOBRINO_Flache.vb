@@ -574,26 +574,19 @@ Public Class ucOBRINO_Flache
 
         Dim LstID_GemarkungOK As New List(Of Integer)
         Dim LstID_QuasatorOK As New List(Of Integer)
-        ' Counts the distinct SRIDs among the candidate site geometries. The direct server-side
-        ' intersection below runs only if sites, districts and this head's areas together have at most
-        ' one SRID. SQL Server geometry methods return NULL when operands have different SRIDs, so
-        ' mixed data goes through the conversion branch further down.
-        Dim bolSREID_4326 As Boolean = C_Data.Table("SELECT count(DISTINCT( GEO_POSITION.GEO.STSrid)  ) CNT " & strsqlWO).Rows(0)("CNT") <= 1
-
-        If bolSREID_4326 Then
-            bolSREID_4326 = C_Data.Table("Select count(DISTINCT( GEO_POSITION.GEO.STSrid)  ) CNT " & strsqlGemar).Rows(0)("CNT") <= 1
-        End If
-
-        If bolSREID_4326 Then
-            strReturn = "Select count(DISTINCT( S.SRID)  ) CNT FROM (SELECT GEO_POSITION.GEO.STSrid SRID " &
+        ' Counts the distinct SRIDs among this head's areas and the candidate site and district
+        ' geometries. The direct server-side intersection below runs only if sites, districts and
+        ' this head's areas together have at most one SRID. SQL Server geometry methods return NULL
+        ' when operands have different SRIDs, so mixed data goes through the conversion branch
+        ' further down.
+        strReturn = "Select count(DISTINCT( S.SRID)  ) CNT FROM (SELECT GEO_POSITION.GEO.STSrid SRID " &
           " FROM GEO_POSITION " &
           " INNER JOIN " & tblFlach & " FL On FL.ID_GEO_POSITION = GEO_POSITION.ID " &
           " WHERE FL." & strField_FK & " =0" & Id_Kopf &
           " UNION SELECT GEO_POSITION.GEO.STSrid " & strsqlWO &
           " UNION SELECT GEO_POSITION.GEO.STSrid " & strsqlGemar & ") S"
 
-            bolSREID_4326 = C_Data.Table(strReturn).Rows(0)("CNT") <= 1
-        End If
+        Dim bolSREID_4326 As Boolean = C_Data.Table(strReturn).Rows(0)("CNT") <= 1
 
 
         Dim strsqlCond As String        'String für SQG Suche
