@@ -82,7 +82,6 @@ Public Class ucMapBM
         ' The map type and access mode menus are always hidden here.
         bsiKartentyp.Visibility = BarItemVisibility.Never
         bsiAccessMode.Visibility = BarItemVisibility.Never
-        bbiImageMapPolter.Enabled = Id_Polter <> 0
         bbiImageMapBM.Enabled = Not bolReadOnly
         bbiImageMapPolter.Enabled = Id_Polter <> 0 AndAlso Not bolReadOnly
     End Sub
