@@ -327,12 +327,8 @@ Partial Public Class F_HAB_Mengen
         ' must come first because CDbl fails on an empty string. An empty or zero quantity changes
         ' nothing, which also keeps the division away from zero.
         If tsAtto.IsOn = True AndAlso ucnMengeAtto.Value.ToString <> "" AndAlso CDbl(ucnMengeAtto.Value) <> 0 Then
-            If tsAtto.IsOn = True Then
-                If ucnKubatur.Value <> "" AndAlso ucnMengeAtto.Value <> "" Then
-                    ucnUFaktAtto.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeAtto.Value), 6, MidpointRounding.AwayFromZero)
-                Else
-                    ucnUFaktAtto.Value = ""
-                End If
+            If ucnKubatur.Value <> "" AndAlso ucnMengeAtto.Value <> "" Then
+                ucnUFaktAtto.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeAtto.Value), 6, MidpointRounding.AwayFromZero)
             Else
                 ucnUFaktAtto.Value = ""
             End If
@@ -341,12 +337,8 @@ Partial Public Class F_HAB_Mengen
 
     Private Sub ucnMengeMWH_ValueChanged() Handles ucnMengeMWH.ValueChanged
         If tsMWH.IsOn = True AndAlso ucnMengeMWH.Value.ToString <> "" AndAlso CDbl(ucnMengeMWH.Value) <> 0 Then
-            If tsMWH.IsOn = True Then
-                If ucnKubatur.Value <> "" AndAlso ucnMengeMWH.Value <> "" Then
-                    ucnUFaktMWH.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeMWH.Value), 6, MidpointRounding.AwayFromZero)
-                Else
-                    ucnUFaktMWH.Value = ""
-                End If
+            If ucnKubatur.Value <> "" AndAlso ucnMengeMWH.Value <> "" Then
+                ucnUFaktMWH.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeMWH.Value), 6, MidpointRounding.AwayFromZero)
             Else
                 ucnUFaktMWH.Value = ""
             End If
@@ -355,12 +347,8 @@ Partial Public Class F_HAB_Mengen
 
     Private Sub ucnMengeLutro_ValueChanged() Handles ucnMengeLutro.ValueChanged
         If tsLutro.IsOn = True AndAlso ucnMengeLutro.Value.ToString <> "" AndAlso CDbl(ucnMengeLutro.Value) <> 0 Then
-            If tsLutro.IsOn = True Then
-                If ucnKubatur.Value <> "" AndAlso ucnMengeLutro.Value <> "" Then
-                    ucnUFaktLutro.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeLutro.Value), 6, MidpointRounding.AwayFromZero)
-                Else
-                    ucnUFaktLutro.Value = ""
-                End If
+            If ucnKubatur.Value <> "" AndAlso ucnMengeLutro.Value <> "" Then
+                ucnUFaktLutro.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeLutro.Value), 6, MidpointRounding.AwayFromZero)
             Else
                 ucnUFaktLutro.Value = ""
             End If
@@ -369,12 +357,8 @@ Partial Public Class F_HAB_Mengen
 
     Private Sub ucnMengeRM_ValueChanged() Handles ucnMengeRM.ValueChanged
         If tsRM.IsOn = True AndAlso ucnMengeRM.Value.ToString <> "" AndAlso CDbl(ucnMengeRM.Value) <> 0 Then
-            If tsRM.IsOn = True Then
-                If ucnKubatur.Value <> "" AndAlso ucnMengeRM.Value <> "" Then
-                    ucnUFaktRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeRM.Value), 6, MidpointRounding.AwayFromZero)
-                Else
-                    ucnUFaktRM.Value = ""
-                End If
+            If ucnKubatur.Value <> "" AndAlso ucnMengeRM.Value <> "" Then
+                ucnUFaktRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeRM.Value), 6, MidpointRounding.AwayFromZero)
             Else
                 ucnUFaktRM.Value = ""
             End If
@@ -383,12 +367,8 @@ Partial Public Class F_HAB_Mengen
 
     Private Sub ucnMengeSRM_ValueChanged() Handles ucnMengeSRM.ValueChanged
         If tsSRM.IsOn = True AndAlso ucnMengeSRM.Value.ToString <> "" AndAlso CDbl(ucnMengeSRM.Value) <> 0 Then
-            If tsSRM.IsOn = True Then
-                If ucnKubatur.Value <> "" AndAlso ucnMengeSRM.Value <> "" Then
-                    ucnUFaktSRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeSRM.Value), 6, MidpointRounding.AwayFromZero)
-                Else
-                    ucnUFaktSRM.Value = ""
-                End If
+            If ucnKubatur.Value <> "" AndAlso ucnMengeSRM.Value <> "" Then
+                ucnUFaktSRM.Value = Math.Round(CDbl(ucnKubatur.Value) / CDbl(ucnMengeSRM.Value), 6, MidpointRounding.AwayFromZero)
             Else
                 ucnUFaktSRM.Value = ""
             End If
