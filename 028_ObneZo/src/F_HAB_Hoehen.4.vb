@@ -43,10 +43,8 @@ Partial Public Class F_HAB_Hoehen
 
         ' The back value is averaged in only when it is above zero. An empty front value then
         ' leaves the back value alone, e.g. back 24 with front empty gives 24.00.
-        If ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 AndAlso ucnLang_A_v.Value <> "" Then
-            ucnLang_A.Value = c_format.to_string((CDbl(IIf(ucnLang_A_v.Value = "", 0, ucnLang_A_v.Value)) + ucnLang_A_h.Value) / 2, "0.00")
-        ElseIf ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 Then
-            ucnLang_A.Value = c_format.to_string(CDbl(ucnLang_A_h.Value), "0.00")
+        If ucnLang_A_h.Value <> "" AndAlso ucnLang_A_h.Value > 0 Then
+            ucnLang_A.Value = c_format.to_string((CDbl(IIf(ucnLang_A_v.Value = "", ucnLang_A_h.Value, ucnLang_A_v.Value)) + ucnLang_A_h.Value) / 2, "0.00")
         Else
             ucnLang_A.Value = ucnLang_A_v.Value
         End If
