@@ -218,7 +218,9 @@ Partial Public Class F_IZ_Ribb
                     strFrom = GetFrom(TypGen(TypIZ), SelFieldID, strFrom)
 
                     ' RECH_WAREN an passende Lieferschein Zeile anbinden
-                    If Not strFrom.Contains(" LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue) Then strFrom = strFrom & " LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue
+                    ' The join is added only when building from a starting node. Deeper nodes
+                    ' already carry it in their stored FROM.
+                    If InStr(nd.Tag, Separator) = 0 Then strFrom = strFrom & " LEFT JOIN RECH_KOPF RK_LFS on RK_LFS.ID =0" & UpdFieldValue
 
                     ' Den Rest übernehmen wir von der UMS_LFS Bindung
                     strWhere = strWhere & If(strWhere = "", "", " AND ") & " LIEFERSCHEIN_WAREN.ID IS NOT NULL AND LIEFERSCHEIN_WAREN.ID_RECH_WAREN IS NULL" &
