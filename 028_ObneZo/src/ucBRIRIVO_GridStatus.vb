@@ -348,7 +348,6 @@ Public Class ucBRIRIVO_GridStatus
                             Using fs As New System.IO.FileStream(eml_filepath, System.IO.FileMode.Create,
                                                                System.IO.FileAccess.Write)
                                 fs.Write(emlFile, 0, emlFile.Length)
-                                fs.Close()
                             End Using
                             C_PrintXtra.OpenFile(eml_filepath)
                             _bolOpened = True

@@ -515,7 +515,6 @@ Public Class ucControlsPolter
 
             Using fs As System.IO.FileStream = New System.IO.FileStream(fileName, IO.FileMode.Create, IO.FileAccess.Write)
                 fs.Write(fileContent, 0, fileContent.Length)
-                fs.Close()
             End Using
 
             C_PrintXtra.OpenFile(fileName)

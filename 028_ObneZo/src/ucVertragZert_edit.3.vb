@@ -331,7 +331,6 @@ Partial Public Class ucVertragZert_edit
                 ' FileMode.Create overwrites any file of that name.
                 Using num As New IO.FileStream(strFile, IO.FileMode.Create, IO.FileAccess.Write)
                     num.Write(docBlob, 0, docBlob.Length)
-                    num.Close()
                 End Using
 
                 JalviVia.C_PrintXtra.OpenFile(strFile)

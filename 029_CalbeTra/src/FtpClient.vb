@@ -490,7 +490,6 @@ Public Class FtpClient
 					' Only the file name is used, so the file lands in the current remote
 					' folder and the local folder path is dropped.
 					ClientSftp.UploadFile(fs, Path.GetFileName(paths(Index)))
-					fs.Close()
 					End Using
 				Next
 				Return True
