@@ -219,11 +219,9 @@ Partial Public Class ucAngebotHolz_edit
         gvMain.SetRowCellValue(gvMain.FocusedRowHandle, gvMain.Columns("PREIS"), IIf(strPreise = "", DBNull.Value, strPreise))
     End Sub
     Private Sub bbiPreiseLoschen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPreiseLoschen.ItemClick
-        Dim rowHandle As Integer
-        For i As Integer = 0 To gvMain.DataRowCount - 1
+        For rowHandle As Integer = 0 To gvMain.DataRowCount - 1
             ' Data row handles run from 0 to DataRowCount - 1, so group rows are skipped and rows
             ' in collapsed groups are included. Surcharge rows keep their prices.
-            rowHandle = i
             If gvMain.GetRowCellValue(rowHandle, "ID_ANGEBOT_HOLZ_ABSCHLAG").ToString = "" Then
                 gvMain.SetRowCellValue(rowHandle, gvMain.Columns("PREIS_EINH"), 0)
                 gvMain.SetRowCellValue(rowHandle, gvMain.Columns("PREIS"), 0)

@@ -944,9 +944,7 @@ If(IsFilter, "1", "0") & " IST_FILTER")
     Public Function ValidGrid() As Boolean
         Dim validRows As Boolean = True
         gvJALVEVIA.CloseEditor()
-        For c As Integer = 0 To gvJALVEVIA.DataRowCount - 1
-            Dim rowIndex As Integer = c
-            If gvJALVEVIA.GetDataRow(rowIndex) Is Nothing Then Continue For
+        For rowIndex As Integer = 0 To gvJALVEVIA.DataRowCount - 1
             Dim validRow As Boolean = ValidDataRow(rowIndex)
             If Not validRow Then validRows = validRow : Exit For
         Next

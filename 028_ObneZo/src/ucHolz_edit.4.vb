@@ -248,8 +248,7 @@ Partial Public Class ucHolz_edit
         Dim LastRowHandle As Integer = gvMain.DataRowCount - 1
         ' Data row handles run from 0 to DataRowCount - 1, so this covers the filtered rows,
         ' including those in collapsed groups.
-        For i As Integer = 0 To LastRowHandle
-            Dim rHandle As Integer = i
+        For rHandle As Integer = 0 To LastRowHandle
             ' Surcharge lines keep their amounts; only ordinary lines are zeroed.
             If gvMain.GetRowCellValue(rHandle, "ID_RECH_HOLZ_ABSCHLAG").ToString = "" Then
                 gvMain.SetRowCellValue(rHandle, gvMain.Columns("PREIS_EINH"), 0)

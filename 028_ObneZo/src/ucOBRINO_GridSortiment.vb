@@ -421,35 +421,31 @@ Public Class ucOBRINO_GridSortiment
             'String bauen
             Dim sbGridViewParameter As List(Of String) = New List(Of String)
 
-            For n As Integer = 0 To gvSortiment.DataRowCount - 1
-                Dim rowIndex As Integer = n
+            For rowIndex As Integer = 0 To gvSortiment.DataRowCount - 1
 
-                If gvSortiment.GetDataRow(rowIndex) IsNot Nothing Then
-
-                    ' Each grid row becomes one SELECT of literals. The "0" prefix turns an empty
-                    ' ID into 0, which matches no stored ID, so MERGE inserts that row. Decimal
-                    ' commas become dots for SQL, e.g. 12,5 becomes 12.5. An empty MENGE is saved
-                    ' as 0 and other empty numbers as NULL. Quotes in BEMERKUNG are doubled.
-                    sbGridViewParameter.Add("SELECT" & " 0" & gvSortiment.GetRowCellValue(rowIndex, "ID").ToString & " ID," &
-                                             Id_Kopf & " ID_OBRINO_KOPF," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "LDNR").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LDNR").ToString, ",", ".")) & " LDNR," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZART").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZART").ToString, ",", ".")) & " ID_T_HOLZART," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZSORTE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZSORTE").ToString, ",", ".")) & " ID_T_HOLZSORTE," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_GKL").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_GKL").ToString, ",", ".")) & " ID_T_GKL," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "MENGE").ToString = "", "0", Replace(gvSortiment.GetRowCellValue(rowIndex, "MENGE").ToString, ",", ".")) & " MENGE," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_VON").ToString, ",", ".")) & " LAENGE_VON," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_BIS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_BIS").ToString, ",", ".")) & " LAENGE_BIS," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_ZUGABE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_ZUGABE").ToString, ",", ".")) & " LAENGE_ZUGABE," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "MDM_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "MDM_VON").ToString, ",", ".")) & " MDM_VON," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "MDM_BIS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "MDM_BIS").ToString, ",", ".")) & " MDM_BIS," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ZDM_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ZDM_VON").ToString, ",", ".")) & " ZDM_VON," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "STOCK_MAX").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "STOCK_MAX").ToString, ",", ".")) & " STOCK_MAX," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ERLOS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ERLOS").ToString, ",", ".")) & " ERLOS," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ID_ADR_KUNDE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_ADR_KUNDE").ToString, ",", ".")) & " ID_ADR_KUNDE," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "ID_OBRINO_T_QUASATOR").ToString = "", "NULL", gvSortiment.GetRowCellValue(rowIndex, "ID_OBRINO_T_QUASATOR").ToString) & " ID_OBRINO_T_QUASATOR," &
-                                    If(gvSortiment.GetRowCellValue(rowIndex, "BEMERKUNG").ToString = "", "NULL", "'" & Replace(gvSortiment.GetRowCellValue(rowIndex, "BEMERKUNG").ToString(), "'", "''") & "'") & " BEMERKUNG," &
-                                    $"{C_SharedData.ID_User} ID_USERS, {C_SharedData.ID_User} ID_USERS_ANDERUNG, {"GETDATE()"} DATUM, {"GETDATE()"} DATUM_ANDERUNG   ")
-                End If
+                ' Each grid row becomes one SELECT of literals. The "0" prefix turns an empty
+                ' ID into 0, which matches no stored ID, so MERGE inserts that row. Decimal
+                ' commas become dots for SQL, e.g. 12,5 becomes 12.5. An empty MENGE is saved
+                ' as 0 and other empty numbers as NULL. Quotes in BEMERKUNG are doubled.
+                sbGridViewParameter.Add("SELECT" & " 0" & gvSortiment.GetRowCellValue(rowIndex, "ID").ToString & " ID," &
+                                         Id_Kopf & " ID_OBRINO_KOPF," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "LDNR").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LDNR").ToString, ",", ".")) & " LDNR," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZART").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZART").ToString, ",", ".")) & " ID_T_HOLZART," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZSORTE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_HOLZSORTE").ToString, ",", ".")) & " ID_T_HOLZSORTE," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ID_T_GKL").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_T_GKL").ToString, ",", ".")) & " ID_T_GKL," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "MENGE").ToString = "", "0", Replace(gvSortiment.GetRowCellValue(rowIndex, "MENGE").ToString, ",", ".")) & " MENGE," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_VON").ToString, ",", ".")) & " LAENGE_VON," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_BIS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_BIS").ToString, ",", ".")) & " LAENGE_BIS," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_ZUGABE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "LAENGE_ZUGABE").ToString, ",", ".")) & " LAENGE_ZUGABE," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "MDM_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "MDM_VON").ToString, ",", ".")) & " MDM_VON," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "MDM_BIS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "MDM_BIS").ToString, ",", ".")) & " MDM_BIS," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ZDM_VON").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ZDM_VON").ToString, ",", ".")) & " ZDM_VON," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "STOCK_MAX").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "STOCK_MAX").ToString, ",", ".")) & " STOCK_MAX," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ERLOS").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ERLOS").ToString, ",", ".")) & " ERLOS," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ID_ADR_KUNDE").ToString = "", "NULL", Replace(gvSortiment.GetRowCellValue(rowIndex, "ID_ADR_KUNDE").ToString, ",", ".")) & " ID_ADR_KUNDE," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "ID_OBRINO_T_QUASATOR").ToString = "", "NULL", gvSortiment.GetRowCellValue(rowIndex, "ID_OBRINO_T_QUASATOR").ToString) & " ID_OBRINO_T_QUASATOR," &
+                                If(gvSortiment.GetRowCellValue(rowIndex, "BEMERKUNG").ToString = "", "NULL", "'" & Replace(gvSortiment.GetRowCellValue(rowIndex, "BEMERKUNG").ToString(), "'", "''") & "'") & " BEMERKUNG," &
+                                $"{C_SharedData.ID_User} ID_USERS, {C_SharedData.ID_User} ID_USERS_ANDERUNG, {"GETDATE()"} DATUM, {"GETDATE()"} DATUM_ANDERUNG   ")
             Next
             gvSortiment.ActiveFilterEnabled = bFilterAktiv
 
