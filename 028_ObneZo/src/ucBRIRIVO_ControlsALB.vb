@@ -752,13 +752,11 @@ Public Class ucBRIRIVO_ControlsALB
                 uchAbfOrt.ValuePressCtrlOK = "ID"
 
                 Dim Tab As DataTable = DorlaVex.C_Data.Table(S)
-                Dim sLager As String = ""
 
-                For i = 0 To Tab.Rows.Count - 1
+                If Tab.Rows.Count > 0 Then
                     uchAbfOrt.ValueID = IDs
-                    sLager &= Tab.Rows(i).Item("LAGER") & IIf(i = Tab.Rows.Count - 1, "", ", ")
-                    uchAbfOrt.Value = sLager
-                Next
+                    uchAbfOrt.Value = String.Join(", ", Tab.Rows.Cast(Of DataRow)().Select(Function(r) r("LAGER").ToString()))
+                End If
                 Tab = Nothing
             End If
         End If

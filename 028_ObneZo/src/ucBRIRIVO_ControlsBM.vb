@@ -845,13 +845,10 @@ Public Class ucBRIRIVO_ControlsBM
                 uchAbfOrt.ValuePressCtrlOK = "ID"
                 Dim Dat As DataTable = DorlaVex.C_Data.Table(select_txt)
 
-                Dim i As Integer
-                Dim lager_txt As String = ""
-                For i = 0 To Dat.Rows.Count - 1
+                If Dat.Rows.Count > 0 Then
                     uchAbfOrt.ValueID = strh
-                    lager_txt = lager_txt & Dat.Rows(i).Item("LAGER") & IIf(i = Dat.Rows.Count - 1, "", ", ")
-                    uchAbfOrt.Value = lager_txt
-                Next
+                    uchAbfOrt.Value = String.Join(", ", Dat.Rows.Cast(Of DataRow)().Select(Function(r) r("LAGER").ToString()))
+                End If
                 Dat = Nothing
             End If
         End If

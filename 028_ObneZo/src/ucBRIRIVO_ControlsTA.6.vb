@@ -264,11 +264,11 @@ Partial Public Class ucBRIRIVO_ControlsTA
                 strSQL = "SELECT " & strC & " AS LAGER FROM ADR_LAGERPLATZ WHERE ID IN ( " & IdListe(strID) & ") "
                 uchAbfOrt.ValuePressCtrlOK = "ID"   ' dann läuft Aufruf mit ID=Wert
                 Dim dtAuswahl As DataTable = C_Data.Table(strSQL)
-                For i = 0 To dtAuswahl.Rows.Count - 1
+                If dtAuswahl.Rows.Count > 0 Then
                     ' ValueID receives the whole ID list from the dialog, not a single ID.
                     uchAbfOrt.ValueID = strID
-                    uchAbfOrt.Value = If(i = 0, "", uchAbfOrt.Value) & dtAuswahl.Rows(i)("LAGER") & IIf(i = dtAuswahl.Rows.Count - 1, "", ", ")
-                Next
+                    uchAbfOrt.Value = String.Join(", ", dtAuswahl.Rows.Cast(Of DataRow)().Select(Function(r) r("LAGER").ToString()))
+                End If
                 dtAuswahl = Nothing
             End If
         End If
