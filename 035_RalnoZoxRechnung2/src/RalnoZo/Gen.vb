@@ -1155,12 +1155,6 @@ Public Class Gen
             {{"UserName", UserName}, {"DeviceID", MacAddress}, {"AppName", appName}, {"Action", "Xrech Validation"}}
         hederStr = JsonConvert.SerializeObject(dictHeders)
 
-        Dim login_token = getLoginToken("YOUR_USER", "YOUR_PASSWORD", "XRECH")
-
-        'Add Header
-        http.DefaultRequestHeaders.Add(hederName, hederStr)
-        http.DefaultRequestHeaders.Add("Authorization", "Bearer " & login_token)
-
 
         ' With camelCase and case-insensitive matching, service fields such as "success" and
         ' "data" bind to the Pascal-case properties.
@@ -1170,6 +1164,12 @@ Public Class Gen
             }
 
         Try
+            Dim login_token = getLoginToken("YOUR_USER", "YOUR_PASSWORD", "XRECH")
+
+            'Add Header
+            http.DefaultRequestHeaders.Add(hederName, hederStr)
+            http.DefaultRequestHeaders.Add("Authorization", "Bearer " & login_token)
+
             Using multipartContent = New MultipartFormDataContent()
                 ' Agrega el archivo XML
                 Using fileStream = New FileStream(pFilePath, FileMode.Open, FileAccess.Read)
@@ -1213,6 +1213,8 @@ Public Class Gen
             defServiceResponse.Success = False
             defServiceResponse.Message = $"Unexpected error: {ex.Message}"
             defServiceResponse.ErrorCode = "CLI05"
+        Finally
+            http.Dispose()
         End Try
 
         If defServiceResponse.Success Then
@@ -1222,29 +1224,32 @@ Public Class Gen
 
             Dim zipFolder As String = Path.GetDirectoryName(pFileValidateZip)
             Dim zip As ZipArchive = ZipFile.OpenRead(pFileValidateZip)
-            For ii As Integer = 0 To zip.Entries.Count - 1
-                ' The extension test is case-sensitive, and only .xml and .html entries are
-                ' extracted. If there are several of a kind, the last one wins.
-                If Path.GetExtension(zip.Entries(ii).FullName) = ".xml" Then
-                    Dim targetXml As String = zipFolder & "\" & zip.Entries(ii).FullName
-                    If IsInsideFolder(zipFolder, targetXml) Then
-                        retFileXML = targetXml
-                        ' ExtractToFile without overwrite fails when the target already exists,
-                        ' for example from an earlier run.
-                        zip.Entries(ii).ExtractToFile(retFileXML)
+            Try
+                For ii As Integer = 0 To zip.Entries.Count - 1
+                    ' The extension test is case-sensitive, and only .xml and .html entries are
+                    ' extracted. If there are several of a kind, the last one wins.
+                    If Path.GetExtension(zip.Entries(ii).FullName) = ".xml" Then
+                        Dim targetXml As String = zipFolder & "\" & zip.Entries(ii).FullName
+                        If IsInsideFolder(zipFolder, targetXml) Then
+                            retFileXML = targetXml
+                            ' ExtractToFile with overwrite replaces a target that already exists,
+                            ' for example from an earlier run.
+                            zip.Entries(ii).ExtractToFile(retFileXML, True)
+                        End If
                     End If
-                End If
-                If Path.GetExtension(zip.Entries(ii).FullName) = ".html" Then
-                    Dim targetHtml As String = zipFolder & "\" & zip.Entries(ii).FullName
-                    If IsInsideFolder(zipFolder, targetHtml) Then
-                        retFileHtml = targetHtml
-                        zip.Entries(ii).ExtractToFile(retFileHtml)
+                    If Path.GetExtension(zip.Entries(ii).FullName) = ".html" Then
+                        Dim targetHtml As String = zipFolder & "\" & zip.Entries(ii).FullName
+                        If IsInsideFolder(zipFolder, targetHtml) Then
+                            retFileHtml = targetHtml
+                            zip.Entries(ii).ExtractToFile(retFileHtml, True)
+                        End If
                     End If
-                End If
-            Next
-            ' The archive must be released before the file can be deleted.
-            zip.Dispose()
-            Call File.Delete(pFileValidateZip)
+                Next
+            Finally
+                ' The archive must be released before the file can be deleted.
+                zip.Dispose()
+                Call File.Delete(pFileValidateZip)
+            End Try
         Else
             errSepa = defServiceResponse.Message
         End If
@@ -1277,16 +1282,18 @@ Public Class Gen
 
         Dim jsonContent As New StringContent(jsonString, Encoding.UTF8, "application/json")
         ' Send POST request
-        Dim client As New HttpClient()
-        Dim response As HttpResponseMessage = client.PostAsync(loginUrl, jsonContent).Result
+        Using client As New HttpClient()
+            Using response As HttpResponseMessage = client.PostAsync(loginUrl, jsonContent).Result
 
-        If response.IsSuccessStatusCode Then
-            Dim responseString As String = response.Content.ReadAsStringAsync().Result
-            Dim responseObject As Dictionary(Of String, String) = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(responseString)
-            ret = responseObject("token")
-        Else
-            Console.WriteLine("Login failed: " & response.StatusCode)
-        End If
+                If response.IsSuccessStatusCode Then
+                    Dim responseString As String = response.Content.ReadAsStringAsync().Result
+                    Dim responseObject As Dictionary(Of String, String) = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(responseString)
+                    ret = responseObject("token")
+                Else
+                    Console.WriteLine("Login failed: " & response.StatusCode)
+                End If
+            End Using
+        End Using
         Return ret
     End Function
 End Class
