@@ -158,36 +158,27 @@ Partial Public Class F_IZ_Ribb
                 ' Only these types are validated, and a failed check leaves nothing added. Change
                 ' lists, stock bookings, orders and KVIZ go straight to the insert.
                 If Not RowsAddValid_Abrechnung() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
                     'Log Anzeige
                     Exit Sub
                 End If
             Case "RECH_HDS"
                 If Not RowsAddValid() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-
                     Exit Sub
                 End If
             Case "RECH_HW"
                 If Not RowsAddValid_HW() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-
                     Exit Sub
                 End If
             Case "BM_HDS"
                 If Not RowsAddValid_BM_HDS() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-
                     Exit Sub
                 End If
             Case "ANGEBOT_HDS"
                 If Not RowsAddValid_Angebot() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
                     Exit Sub
                 End If
             Case "LFS_RECH_WAREN"
                 If Not RowsAddValid_RechLfsWaren() Then
-                    C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
                     Exit Sub
                 End If
         End Select
@@ -407,12 +398,9 @@ Partial Public Class F_IZ_Ribb
                 bolRefresh = True
         End Select
         '_____________________________________________________________________________________
-        Catch
-            C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
-            Throw
-        End Try
-
+        Finally
         C_Data.ExecuteSQL("DROP TABLE #IZ_ADD")
+        End Try
         '_____________________________________________________________________________________
 
         If bolRefresh Then RefreshListView(tlIZ.FocusedNode.Tag)
