@@ -53,13 +53,15 @@ Partial Public Class F_IZ_Ribb
             End If
         End With
         Dim strValue As String = ""
+        Dim strValueSTK As String = ""
         Dim IO_Box = New CalneRio.F_InputBox
+        Try
 
         ' Repeats until the input is numeric, above zero and below the current quantity, since a
         ' split must leave something behind.
         Do
             If IO_Box.Run(ColString("1140"), CalbeTra.c_format.to_string(bdMenge, "0.00") & " " & strME, strValue, "") Then
-                If strValue = "" Then IO_Box.Dispose() : Exit Sub
+                If strValue = "" Then Exit Sub
                 If Not IsNumeric(strValue) Then
                     LanviVo.C_MssgBox.Meldung("FE-GL-02", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                 Else
@@ -70,18 +72,16 @@ Partial Public Class F_IZ_Ribb
                     End If
                 End If
             Else
-                IO_Box.Dispose()
                 Exit Sub
             End If
         Loop
 
-        Dim strValueSTK As String = ""
         ' The piece count is asked only for more than one piece. Otherwise strValueSTK stays empty
         ' and STK is left unchanged on both records.
         If intSTK > 1 Then
             Do
                 If IO_Box.Run(ColString("1140"), intSTK & " " & ColString("573"), strValueSTK, "") Then
-                    If strValueSTK = "" Then IO_Box.Dispose() : Exit Sub
+                    If strValueSTK = "" Then Exit Sub
                     If Not IsNumeric(strValueSTK) Then
                         LanviVo.C_MssgBox.Meldung("FE-GL-02", LanviVo.ucMssgBoxTyp.Fehler, "", "")
                     Else
@@ -99,12 +99,13 @@ Partial Public Class F_IZ_Ribb
                         End Select
                     End If
                 Else
-                    IO_Box.Dispose()
                     Exit Sub
                 End If
             Loop
         End If
+        Finally
         IO_Box.Dispose()
+        End Try
 
         Dim habKopie As c_hab_Kopie = New c_hab_Kopie()
 
