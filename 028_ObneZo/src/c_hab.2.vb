@@ -119,7 +119,6 @@ Partial Public Class c_hab
             pReadOnly = True
          End If
       End If
-      Dim pv_ID_Item As Integer = pIdItem
       Dim pv_frmHabTab As New DevExpress.XtraEditors.XtraForm
       Dim userClass As UserControl
 
