@@ -1375,12 +1375,12 @@ FIn:
         cGenNr.gen(ucNummer, LanviVo.C_SharedData.ID_ACL)
         Dim strKopfNummer As String = ucNummer.Value
         If Not ucNummer.ValueLock Then
-            Dim frmInputBox As New CalneRio.F_InputBox
-            Do
-                If frmInputBox.Run("", ucNummer.ValueCaption, strKopfNummer, "", 20) = False Then frmInputBox.Dispose() : Return False
-                ucNummer.Value = strKopfNummer
-            Loop Until cGenNr.Check()
-            frmInputBox.Dispose()
+            Using frmInputBox As New CalneRio.F_InputBox
+                Do
+                    If frmInputBox.Run("", ucNummer.ValueCaption, strKopfNummer, "", 20) = False Then Return False
+                    ucNummer.Value = strKopfNummer
+                Loop Until cGenNr.Check()
+            End Using
         Else
             If Not cGenNr.Check() Then Return False
         End If

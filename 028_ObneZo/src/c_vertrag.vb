@@ -1332,15 +1332,15 @@ WhEnd:
 			End If
 		Else
 			If bolInBackground Then
-				Dim myForm As New F_InputBox
-				Do
-					' The user edits the proposal until it is unique. Cancelling or clearing the
-					' field returns "" and nothing is written.
-					If myForm.Run("", arrTxt.Item("696"), strNum, "FILENAME", 50) = False Then myForm.Dispose() : Return ("")
-					If strNum = "" Then myForm.Dispose() : Return ("")
-				Loop Until UniqueVertNummer(strNum, 0)
-				DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET NUMMER = '" & Replace(strNum, "'", "''") & "' WHERE ID = " & ID_Kopf)
-				myForm.Dispose()
+				Using myForm As New F_InputBox
+					Do
+						' The user edits the proposal until it is unique. Cancelling or clearing the
+						' field returns "" and nothing is written.
+						If myForm.Run("", arrTxt.Item("696"), strNum, "FILENAME", 50) = False Then Return ("")
+						If strNum = "" Then Return ("")
+					Loop Until UniqueVertNummer(strNum, 0)
+					DorlaVex.C_Data.ExecuteSQL("UPDATE VERTRAG_KOPF SET NUMMER = '" & Replace(strNum, "'", "''") & "' WHERE ID = " & ID_Kopf)
+				End Using
 			End If
 			Return (strNum)
 		End If
