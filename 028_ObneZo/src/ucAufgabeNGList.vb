@@ -581,11 +581,8 @@ Public Class ucAufgabeNGList
 
   Private Sub BuildFilterMenu(pMenu As DevExpress.XtraBars.PopupMenu, pLookup As List(Of AufgabeNGLookupItem), pGroupIndex As Integer)
 
-    Dim oldItems As List(Of DevExpress.XtraBars.BarItem) = pMenu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item).ToList()
+    CalneRio.C_Menu.DisposeItems(pMenu.ItemLinks)
     pMenu.ItemLinks.Clear()
-    For Each oldItem In oldItems
-      oldItem.Dispose()
-    Next
     Dim currentId As Integer? = If(pGroupIndex = FILTER_GROUP_STATUS, _statusId, _priorityId)
 
 
