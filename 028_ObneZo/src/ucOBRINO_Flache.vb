@@ -795,15 +795,13 @@ Public Class ucOBRINO_Flache
                 End Try
             End If
 
-            ' Dropped explicitly. A later search in the same session would otherwise fail at
-            ' CREATE TABLE because the tables still exist.
-            C_Data.ExecuteSQL("DROP TABLE #tmp_GEO")
-            C_Data.ExecuteSQL("DROP TABLE #tmp_OBRINO")
             WaitFormDialog.CloseForm()
             Catch
                 WaitFormDialog.CloseForm()
                 Throw
             Finally
+                ' Dropped explicitly on every path. A later search in the same session would
+                ' otherwise fail at CREATE TABLE because the tables still exist.
                 C_Data.ExecuteSQL("IF OBJECT_ID('tempdb..#tmp_GEO') IS NOT NULL DROP TABLE #tmp_GEO")
                 C_Data.ExecuteSQL("IF OBJECT_ID('tempdb..#tmp_OBRINO') IS NOT NULL DROP TABLE #tmp_OBRINO")
             End Try
