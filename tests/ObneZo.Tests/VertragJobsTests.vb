@@ -278,39 +278,17 @@ Public Class VertragJobsTests
     ''' <summary>A price line of 80 saved in a contract's price panel, selected, and changed in the serial change as
     ''' pChoose keys it; returns the line's price after the change.</summary>
     Private Function SerialChangeOfAPriceLineOf80(pChoose As Action(Of Global.ObneZo.F_Vertrag_SerienAnderung)) As Double
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
-        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
-        Dim failures As New List(Of Exception)
-        InContract(
-            Sub(f)
-                Dim dp = M(f, "docPreis")
-                Doc(dp, True)
-                Dim up = dp.MaximizedControl
-                Click(up, "bbiNeu")
-                M(up, "uctBezeichnung").Value = "Fichte Langholz"
-                Key(M(up, "ucnPreis"), "80")
-                Key(M(up, "uchMe"), "fm")
-                M(up, "uctHolzart").Value = "FI"
-                Click(up, "bbiSpeichern")
-                M(up, "gvPreis").SelectRow(0)
-                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
-                    Sub(w)
-                        pChoose(w)
-                        Click(w, "bbiSerienAnderung")
-                    End Sub, failures)
-                    Click(up, "bbiSerienAnderung")
-                End Using
-                Doc(dp, False)
-            End Sub)
-        If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
+        ShownAfterSerialChangeOfAPriceLineOf80(pChoose)
         Assert.Contains("IN-GL-32", Messages())
         Dim line = DorlaVex.C_Data.Table("SELECT BEZEICHNUNG, SELEKTION_NG, CAST(PREIS AS FLOAT) FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows.Cast(Of DataRow).Single()
         Assert.Equal("Fichte Langholz|57|8|FI", String.Join("|", line(0), line(1)))
         Return CDbl(line(2))
     End Function
 
-    <Fact>
-    Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeOnlyRenewsTheLabels_ShowsTheRenewedLabel()
+    ''' <summary>A price line of 80 saved in a contract's price panel, selected, and changed in the serial change as
+    ''' pChoose keys it; pChanged, if given, runs on the serial change once its button is clicked. Returns the line's
+    ''' label the panel shows after the change.</summary>
+    Private Function ShownAfterSerialChangeOfAPriceLineOf80(pChoose As Action(Of Global.ObneZo.F_Vertrag_SerienAnderung), Optional pChanged As Action(Of Global.ObneZo.F_Vertrag_SerienAnderung) = Nothing) As String
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ) VALUES (N'FI')")
         Dim failures As New List(Of Exception), shown As String = ""
@@ -328,10 +306,9 @@ Public Class VertragJobsTests
                 M(up, "gvPreis").SelectRow(0)
                 Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
                     Sub(w)
-                        ' Only the option that renews the labels from the lines' selections.
-                        Click(w, "bciBeziechAktualisieren")
+                        pChoose(w)
                         Click(w, "bbiSerienAnderung")
-                        Assert.False(w.Visible, "the serial change stayed open; messages: " & Messages())
+                        If pChanged IsNot Nothing Then pChanged(w)
                     End Sub, failures)
                     Click(up, "bbiSerienAnderung")
                 End Using
@@ -339,6 +316,17 @@ Public Class VertragJobsTests
                 Doc(dp, False)
             End Sub)
         If failures.Count > 0 Then Throw New Exception("in the serial change; messages: " & Messages(), failures(0))
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub F_Vertrag_PriceLineSaved_ThenItsSerialChangeOnlyRenewsTheLabels_ShowsTheRenewedLabel()
+        Dim shown = ShownAfterSerialChangeOfAPriceLineOf80(
+            Sub(w)
+                ' Only the option that renews the labels from the lines' selections.
+                Click(w, "bciBeziechAktualisieren")
+            End Sub,
+            Sub(w) Assert.False(w.Visible, "the serial change stayed open; messages: " & Messages()))
         Assert.Equal("FI|FI", shown & "|" & DorlaVex.C_Data.Table("SELECT BEZEICHNUNG FROM VERTRAG_PREIS WHERE ID_VERTRAG = 1").Rows(0)(0).ToString)
     End Sub
 
