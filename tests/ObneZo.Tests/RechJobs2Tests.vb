@@ -250,20 +250,20 @@ Public Class RechJobs2Tests
         Assert.Equal(0, CInt(DorlaVex.C_Data.Table("SELECT COUNT(*) FROM RECH_HOLZ_HAB").Rows(0)(0)))
     End Sub
 
-    <Fact>
-    Public Sub F_Angebot_Timber_ListChosenByTheTreeColumnTheUserPicks_EntriesBecomeTheOffersLines()
+    ''' <summary>List Hieb 1 with entry 1 (10 fm), offer 1 to customer 1; pRows: rows made after them. The offer's timber
+    ''' step (as the wizard's and the offer's Holz item open it): with no saved model the tree has no groups; the user picks
+    ''' the list's name as the tree's column, then adds the list's entries and goes on.</summary>
+    Private Sub OfferTimberByTheListsColumn(ParamArray pRows() As String)
         For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
                        "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1)",
                        "INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster')",
                        "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
                        "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
                        "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10)",
-                       "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU) VALUES (1, 1, 1)"}
+                       "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU) VALUES (1, 1, 1)"}.Concat(pRows)
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         Dim failures As New List(Of Exception)
-        ' The offer's timber step (as the wizard's and the offer's Holz item open it): with no saved model the tree has
-        ' no groups; the user picks the list's name as the tree's column, then adds the list's entries and goes on.
         Using tm = OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
             Sub(z)
                 Using tc = OnDialog(Of CalneRio.F_ColumnSelect)(
@@ -284,6 +284,11 @@ Public Class RechJobs2Tests
             Assert.True(Global.ObneZo.C_Angebot.ShowHolz(Nothing, 1, ""), Messages())
         End Using
         If failures.Count > 0 Then Throw New Exception("in the timber selection; messages: " & Messages(), failures(0))
+    End Sub
+
+    <Fact>
+    Public Sub F_Angebot_Timber_ListChosenByTheTreeColumnTheUserPicks_EntriesBecomeTheOffersLines()
+        OfferTimberByTheListsColumn()
         ' The entry's line (10 fm), linked to it, and the subtotal after it.
         Assert.Equal("10 1 False|10  True", String.Join("|", DorlaVex.C_Data.Table("SELECT CAST(MENGE AS FLOAT), ID_T_ME, SUBTOTAL FROM ANGEBOT_HOLZ WHERE ID_ANGEBOT_KOPF = 1 ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal("1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ANGEBOT_HOLZ FROM ANGEBOT_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
@@ -291,40 +296,12 @@ Public Class RechJobs2Tests
 
     <Fact>
     Public Sub F_Angebot_Timber_EntryOnTheForestOwnersCreditNote_StillOfferedToTheCustomer()
-        For Each q In {"INSERT INTO T_ME (KURZ, LANG, FM, ATTO, LUTRO, MWH, RM, SRM, TRANSP, HOLZ) VALUES (N'fm', N'Festmeter', 1, 0, 0, 0, 0, 0, 0, 1)",
-                       "INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0, 1, 0, 1), (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 0, 0, 1)",
-                       "INSERT INTO ADR (NUMMER, NAME) VALUES (N'300', N'Muster'), (N'400', N'Waldbesitzer Huber')",
-                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
-                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
-                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_ME, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 10, 10)",
-                       "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU) VALUES (1, 2, 2)",
-                       "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 1)",
-                       "INSERT INTO ANGEBOT_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU) VALUES (1, 1, 1)"}
-            DorlaVex.C_Data.ExecuteSQL(q)
-        Next
-        Dim failures As New List(Of Exception)
         ' The entry was bought: it is on the forest owner's credit note. The offer's timber step still lists it for the
         ' customer; the user adds the list's entries and goes on.
-        Using tm = OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
-            Sub(z)
-                Using tc = OnDialog(Of CalneRio.F_ColumnSelect)(
-                    Sub(d)
-                        Dim t = CType(M(M(d, "UcColumnSelect1"), "tlFields"), DevExpress.XtraTreeList.TreeList)
-                        t.Selection.Clear()
-                        t.Selection.Add(t.FindNodes(Function(n) CStr(n.Tag) = "GENCOL10").Single())
-                        CType(M(M(d, "UcColumnSelect1"), "bAppendSelected"), DevExpress.XtraEditors.SimpleButton).PerformClick()
-                        Click(d, "bbiSpeichern")
-                    End Sub, failures)
-                    Click(z, "bbiTreeViewSpalten")
-                End Using
-                Dim tl = CType(M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
-                tl.FocusedNode = tl.Nodes(0).Nodes(0)
-                Click(z, "bbiEinfugenAlles")
-                Click(z, "bbiWeiter")
-            End Sub, failures)
-            Assert.True(Global.ObneZo.C_Angebot.ShowHolz(Nothing, 1, ""), Messages())
-        End Using
-        If failures.Count > 0 Then Throw New Exception("in the timber selection; messages: " & Messages(), failures(0))
+        OfferTimberByTheListsColumn("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, IST_WALDBESITZER, IST_AUSGANGSRECHNUNG, IST_KALK_AUSSCHLIESSEN, IST_LEER_HABART) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1, 1, 0, 0, 1)",
+                                    "INSERT INTO ADR (NUMMER, NAME) VALUES (N'400', N'Waldbesitzer Huber')",
+                                    "INSERT INTO RECH_KOPF (ID_ACL, ID_T_KAT_ADRESS, ID_ADR_KU) VALUES (1, 2, 2)",
+                                    "INSERT INTO RECH_HOLZ_HAB (ID_RECH_KOPF, ID_HAB) VALUES (1, 1)")
         Assert.Equal("1 1", String.Join(" ", DorlaVex.C_Data.Table("SELECT ID_HAB, ID_ANGEBOT_HOLZ FROM ANGEBOT_HOLZ_HAB").Rows.Cast(Of DataRow).Single().ItemArray))
     End Sub
 
