@@ -31,6 +31,23 @@ Public Class HabJobs2Tests
         Return String.Join(" ", DorlaVex.C_Data.Table(pSql).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Function
 
+    ''' <summary>List 1 opened with the node's Bearbeiten; on its entries' page entry 1 (the stack head) focused and edited,
+    ''' pEdit run on its entry fields (ucHDS), then saved.</summary>
+    Private Shared Sub EditStackHead(ByVal pEdit As Action(Of Object))
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Dim hab = xtc.SelectedTabPage.Controls(0)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
+                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1)
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
+                pEdit(Field(Of Object)(hab, "ucHDS"))
+                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
+            End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+    End Sub
+
     <Fact>
     Public Sub StackHead_GivenAPlainClass_ItsMembersDeletedWithTheirRows()
         MasterRows()
@@ -42,19 +59,8 @@ Public Class HabJobs2Tests
                        "INSERT INTO HAB_RECH_DATA (ID_HAB, ID_T_KAT_ADRESS) VALUES (2, 1), (4, 1)"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        ' The list opened with the node's Bearbeiten; the stack head 1 changed to the plain class and saved; the user confirms.
-        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
-            Sub(f)
-                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
-                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
-                Dim hab = xtc.SelectedTabPage.Controls(0)
-                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
-                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
-                Field(Of Object)(Field(Of Object)(hab, "ucHDS"), "uchKlst").ValueFillByID("3")
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
-            End Sub)
-        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        ' The stack head 1 changed to the plain class and saved; the user confirms.
+        EditStackHead(Sub(hds) Field(Of Object)(hds, "uchKlst").ValueFillByID("3"))
         Assert.Contains("SI-HE-11", Messages())
         Assert.Equal("1 4|1 4|4|3", String.Join("|", Ids("SELECT ID FROM HAB ORDER BY ID"), Ids("SELECT ID_HAB FROM HAB_ZUSATZ ORDER BY ID_HAB"),
                                                   Ids("SELECT ID_HAB FROM HAB_RECH_DATA"), Ids("SELECT ID_T_KLST FROM HAB WHERE ID = 1")))
@@ -71,18 +77,7 @@ Public Class HabJobs2Tests
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         ' The stack head's diameter emptied and saved: the save goes on to its checks.
-        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
-            Sub(f)
-                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
-                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
-                Dim hab = xtc.SelectedTabPage.Controls(0)
-                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(hab, "gvHabdaten")
-                gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).Single(Function(h) CInt(gv.GetRowCellValue(h, "ID")) = 1)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiBearbeiten").PerformClick()
-                Type(Field(Of Object)(Field(Of Object)(hab, "ucHDS"), "ucnDm"), "")
-                Field(Of DevExpress.XtraBars.BarButtonItem)(hab, "bbiSpeichern").PerformClick()
-            End Sub)
-        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        EditStackHead(Sub(hds) Type(Field(Of Object)(hds, "ucnDm"), ""))
         ' Refused as an entry without its volume, as any entry without a diameter is.
         Assert.Contains("FE-GL-10", Messages())
     End Sub
