@@ -62,46 +62,35 @@ Public Class CyvaTraTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub AbiesSheetWithShortRowsIsExported()
+    ''' <summary>An ABIES sheet with pA1 in A1 and "Blochholz" in B1, exported; returns the lines written.</summary>
+    Private Shared Function AbiesLines(pA1 As String) As String()
         Dim xlsx = TempFile(".xlsx")
         Dim result = TempFile(".txt")
         Try
             Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
             writer.AddSheet("ABIES")
             writer.FileOpen("", xlsx)
-            writer.FileCell("A1", 0UI, "Fichte")
+            writer.FileCell("A1", 0UI, pA1)
             writer.FileCell("B1", 0UI, "Blochholz")
             writer.FileClose()
 
             CyvaTra.C_ExcelReader.GetSheetvalue(xlsx, result)
 
-            Assert.Equal({"Fichte" & vbTab & "Blochholz"}, File.ReadAllLines(result))
+            Return File.ReadAllLines(result)
         Finally
             File.Delete(xlsx)
             File.Delete(result)
         End Try
+    End Function
+
+    <Fact>
+    Public Sub AbiesSheetWithShortRowsIsExported()
+        Assert.Equal({"Fichte" & vbTab & "Blochholz"}, AbiesLines("Fichte"))
     End Sub
 
     <Fact>
     Public Sub AbiesCellWithLineBreakStaysOnItsRow()
-        Dim xlsx = TempFile(".xlsx")
-        Dim result = TempFile(".txt")
-        Try
-            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
-            writer.AddSheet("ABIES")
-            writer.FileOpen("", xlsx)
-            writer.FileCell("A1", 0UI, "Fichte" & vbLf & "Tanne")
-            writer.FileCell("B1", 0UI, "Blochholz")
-            writer.FileClose()
-
-            CyvaTra.C_ExcelReader.GetSheetvalue(xlsx, result)
-
-            Assert.Equal({"Fichte<ENTER>Tanne" & vbTab & "Blochholz"}, File.ReadAllLines(result))
-        Finally
-            File.Delete(xlsx)
-            File.Delete(result)
-        End Try
+        Assert.Equal({"Fichte<ENTER>Tanne" & vbTab & "Blochholz"}, AbiesLines("Fichte" & vbLf & "Tanne"))
     End Sub
 
     <Fact>
