@@ -287,20 +287,28 @@ Public Class PlanJobsTests
         Assert.Equal(CDate(z.Rows(0)("DATUM_BUCHUNG")).Date.AddHours(16.5), CDate(z.Rows(0)("GEHEN")))
     End Sub
 
-    <Fact>
-    Public Sub F_Lager_Inventory_CountSaved_BooksTheDifference()
+    ''' <summary>Store Hof with its article Fichte, 10 booked in; the inventory store. The store's node's Bearbeiten; on its
+    ''' inventory tab a new count of the store's article, on which pSteps run.</summary>
+    Private Sub InNewCount(pSteps As Action(Of Global.ObneZo.F_Lager))
         Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
             "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
             "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_INVENTURLAGER, UNZULASSIG) VALUES (N'Inventur', 1, 1, 0)",
             "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
             "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (1, 1)",
             "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')")
-        ' The store's node's Bearbeiten; on its inventory tab a new count of the store's article.
         InForm(Of Global.ObneZo.F_Lager)(
             Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "LAGER_GRUPPE1", 1, False),
             Sub(f)
                 M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
                 Click(f, "bbiNeu")
+                pSteps(f)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F_Lager_Inventory_CountSaved_BooksTheDifference()
+        InNewCount(
+            Sub(f)
                 ' The count lists the expected stock (10); 7 are counted, typed into the cell.
                 Dim gv = M(f, "gvInventur")
                 Assert.Equal(10D, CDec(gv.GetRowCellValue(0, "MENGE")))
@@ -317,18 +325,9 @@ Public Class PlanJobsTests
 
     <Fact>
     Public Sub F_Lager_Inventory_CountChangedToTheExpectedStock_StoresItAndDropsTheDifference()
-        Sql("INSERT INTO T_ME (KURZ) VALUES (N'fm')",
-            "INSERT INTO T_LAGER (KURZ, ID_T_ME) VALUES (N'Hof', 1)",
-            "INSERT INTO T_LAGER (KURZ, ID_T_ME, IST_INVENTURLAGER, UNZULASSIG) VALUES (N'Inventur', 1, 1, 0)",
-            "INSERT INTO WARENKATALOG (KURZ) VALUES (N'Fichte')",
-            "INSERT INTO TSP_LAGER_ARTIKEL (ID_T_LAGER, ID_WARENKATALOG) VALUES (1, 1)",
-            "INSERT INTO LAGERBUCHUNG (ID_T_LAGER, ID_T_WARENKATALOG_ZUGANG, MENGE_ZUGANG, PREIS_EINH_ZUGANG, DATUM_BUCHUNG) VALUES (1, 1, 10, 5, '2026-01-02')")
         ' A count of 7 against the expected 10 is saved; then the same count is edited to 10 and saved again.
-        InForm(Of Global.ObneZo.F_Lager)(
-            Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "LAGER_GRUPPE1", 1, False),
+        InNewCount(
             Sub(f)
-                M(f, "xtc").SelectedTabPage = M(f, "xtpInventur")
-                Click(f, "bbiNeu")
                 LogistikJobsTests.TypeInCell(M(f, "gvInventur"), 0, "MENGE", "7")
                 Click(f, "bbiSpeichern")
                 M(f, "gvInventurKopf").FocusedRowHandle = 0
