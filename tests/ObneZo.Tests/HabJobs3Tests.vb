@@ -300,16 +300,15 @@ Public Class HabJobs3Tests
         Assert.Equal("True False", shown)
     End Sub
 
-    <Fact>
-    Public Sub InvoiceData_OfTheList_OpenedFromItsHeaderPage_ShowsItsEntry()
-        For Each q In {"INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, UNZULASSIG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0)",
-                       "INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
-                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
-                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
-                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)"}
+    ''' <summary>pRows, then list Hieb 1 with entry 1 (round timber, 12.5 fm), opened with the node's Bearbeiten; its header
+    ''' page's invoice data item. Returns the entries its grid shows.</summary>
+    Private Function InvoiceDataRowsOfTheList(ParamArray pRows() As String) As Integer
+        For Each q In pRows.Concat({"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
+                                    "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                                    "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                                    "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)"})
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        ' The list opened with the node's Bearbeiten; its header page's invoice data item.
         Dim rows As Integer = -1
         Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
             Sub(f)
@@ -320,29 +319,18 @@ Public Class HabJobs3Tests
                 End Using
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.Equal(1, rows)
+        Return rows
+    End Function
+
+    <Fact>
+    Public Sub InvoiceData_OfTheList_OpenedFromItsHeaderPage_ShowsItsEntry()
+        Assert.Equal(1, InvoiceDataRowsOfTheList("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_RECHNUNG, UNZULASSIG) VALUES (N'KU', N'Kunde', N'KUNDE', 1, 0)"))
     End Sub
 
     <Fact>
     Public Sub InvoiceData_NoActiveInvoiceCategory_OpensWithItsEntry()
-        For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
-                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
-                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
-                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, STK, MENGE, KUBATUR) VALUES (1, N'1', 1, 3, 12.5, 12.5)"}
-            DorlaVex.C_Data.ExecuteSQL(q)
-        Next
         ' No invoice category yet: the tab counts are summed over no rows.
-        Dim rows As Integer = -1
-        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
-            Sub(f)
-                Field(Of DevExpress.XtraBars.BarButtonItem)(f.Controls.Find("xtpKopfdaten", True).Single().Controls(0), "bbiRechDefault").PerformClick()
-                Using r = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_Rech_Data)().Single()
-                    rows = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(r, "gvHabdaten").DataRowCount
-                    r.Close()
-                End Using
-            End Sub)
-        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
-        Assert.Equal(1, rows)
+        Assert.Equal(1, InvoiceDataRowsOfTheList())
     End Sub
 
     <Fact>
