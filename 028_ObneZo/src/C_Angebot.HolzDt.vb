@@ -73,7 +73,7 @@ Partial Public Class C_Angebot
             dtHAB_LOSGr1.Columns.Add(dtTmp.Columns(i).ColumnName, dtTmp.Columns(i).DataType)
             dtHAB_LOSGr2.Columns.Add(dtTmp.Columns(i).ColumnName, dtTmp.Columns(i).DataType)
         Next
-        For i As Integer = 0 To CInt(NumberOfGroups) + 1
+        For i As Integer = 0 To NumberOfGroups + 1
             dtHAB_LOSGr2.Rows.Add(dtHAB_LOSGr2.NewRow)
         Next
         With dtTmp
@@ -192,7 +192,7 @@ Partial Public Class C_Angebot
 
         ' The SQL returns PREIS as NULL. Prices are summed in a second pass, so these totals start
         ' empty.
-        For j As Integer = 0 To CInt(NumberOfGroups) + 1
+        For j As Integer = 0 To NumberOfGroups + 1
             dtHAB_LOSGr2.Rows(j)("PREIS") = DBNull.Value
         Next
 
@@ -208,7 +208,7 @@ Partial Public Class C_Angebot
                     ' For example, 12.5 × 48.30 gives 603.75. The figure passes through the 0.00
                     ' format, and the totals add that figure, not the raw product.
                     r2 = C_format.to_string(CDbl(dtHAB_LOSGr1.Rows(iRow)("MENGE")) * CDbl(dtHAB_LOSGr1.Rows(iRow)("PREIS_EINH")), "0.00")
-                    For ii As Integer = 0 To CInt(NumberOfGroups) + 1
+                    For ii As Integer = 0 To NumberOfGroups + 1
                         dtHAB_LOSGr2.Rows(ii)("PREIS") = IIf(IsDBNull(dtHAB_LOSGr2.Rows(ii)("PREIS")), 0, dtHAB_LOSGr2.Rows(ii)("PREIS")) + CDbl(r2)
                     Next
                 End If
@@ -263,7 +263,7 @@ Partial Public Class C_Angebot
                     drNew("ID_ANGEBOT_HOLZ_ABSCHLAG") = dtA.Rows(j)("ID")
                     dtHAB_LOSGr1.Rows.InsertAt(drNew, iRow + 1 + j)
                     If drNew("PREIS").ToString <> "" Then
-                        For j1 As Integer = 0 To CInt(NumberOfGroups) + 1
+                        For j1 As Integer = 0 To NumberOfGroups + 1
                             dtHAB_LOSGr2.Rows(j1)("PREIS") = IIf(IsDBNull(dtHAB_LOSGr2.Rows(j1)("PREIS")), 0, dtHAB_LOSGr2.Rows(j1)("PREIS")) + drNew("PREIS")
                         Next
                     End If

@@ -98,8 +98,8 @@ Partial Public Class C_Rech
                         ' 119/119*19 = 19.00 tax and 100.00 net.
                         Dim curWert2 As Decimal = c_format.to_string((curHolz / (100 + curWert1)) * curWert1, "0.00")
                         Dim curWert3 As Decimal = curHolz - curWert2
-                        strNH = CStr(CDbl(If(strNH = "", 0, strNH)) + CDec(curWert3))
-                        strN = CStr(CDbl(If(strN = "", 0, strN)) + CDec(curWert3))
+                        strNH = CStr(CDbl(If(strNH = "", 0, strNH)) + curWert3)
+                        strN = CStr(CDbl(If(strN = "", 0, strN)) + curWert3)
                         strBH = CStr(CDbl(IIf(strBH = "", 0, strBH)) + .Rows(intI1)("PREIS"))
                     End If
                     If blnSkontoHolz Then
@@ -135,8 +135,8 @@ Partial Public Class C_Rech
                         Dim curWert1 As Decimal = dJK(.Rows(intI1)("ID_T_MWST").ToString)
                         Dim curWert2 As Decimal = c_format.to_string((curHolz / (100 + curWert1)) * curWert1, "0.00")
                         Dim curWert3 As Decimal = curHolz - curWert2
-                        strNW = CStr(CDbl(If(strNW = "", 0, strNW)) + CDec(curWert3))
-                        strN = CStr(CDbl(If(strN = "", 0, strN)) + CDec(curWert3))
+                        strNW = CStr(CDbl(If(strNW = "", 0, strNW)) + curWert3)
+                        strN = CStr(CDbl(If(strN = "", 0, strN)) + curWert3)
                         strBH = CStr(CDbl(If(strBH = "", 0, strBH)) + .Rows(intI1)("PREIS"))
                     End If
                     If blnSkontoWaren Then

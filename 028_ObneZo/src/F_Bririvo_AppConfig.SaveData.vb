@@ -103,7 +103,7 @@ Partial Public Class F_Bririvo_AppConfig
 
         ' This holds the header row ID, not pModelId. For a new header, ExecuteFormatSQL has set
         ' rId to the inserted ID. All detail and text rows are keyed by it.
-        Dim ModelId As Integer = CInt(rId)
+        Dim ModelId As Integer = rId
 
         'Sichten Grid Texte speichern          
         Dim slInsertValuesSinger As New List(Of String)

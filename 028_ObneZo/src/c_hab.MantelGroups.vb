@@ -201,7 +201,7 @@ Partial Public Class c_hab
 
                 ' Without a unit, sIdHab stays empty, so both UFAKT and MENGE are written as NULL.
                 If Not iIdTMe = 0 Then
-                    sIdHab = cHab.GetUfakt(CStr(iIdTMe), dtMantel.Rows(i).Item("ID_T_HOLZART").ToString(), dtMantel.Rows(i).Item("ID_T_HOLZSORTE").ToString(), dtMantel.Rows(i).Item("ID_T_GKL").ToString(), dtMantel.Rows(i).Item("ID_T_RINDENKENNZ").ToString(), dtMantel.Rows(i).Item("DAVLANGE").ToString(), pTrocken, eUfaktMantel.ATTO.Menge, CStr(sMenge), "", "")
+                    sIdHab = cHab.GetUfakt(CStr(iIdTMe), dtMantel.Rows(i).Item("ID_T_HOLZART").ToString(), dtMantel.Rows(i).Item("ID_T_HOLZSORTE").ToString(), dtMantel.Rows(i).Item("ID_T_GKL").ToString(), dtMantel.Rows(i).Item("ID_T_RINDENKENNZ").ToString(), dtMantel.Rows(i).Item("DAVLANGE").ToString(), pTrocken, eUfaktMantel.ATTO.Menge, sMenge, "", "")
 
                 End If
 
