@@ -185,9 +185,7 @@ Partial Public Class C_Rech
 
     Public Shared Function ExportDokument(ByVal pIdRechKopf As Integer) As String
 
-        Dim strPath As String = ExportDokument(New ArrayList() From {pIdRechKopf})
-
-        Return strPath
+        Return ExportDokument(New ArrayList() From {pIdRechKopf})
     End Function
 
     'Ablage Download Rechnungsdokumente -> Temp Path

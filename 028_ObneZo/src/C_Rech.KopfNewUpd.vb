@@ -61,8 +61,7 @@ Partial Public Class C_Rech
     ''' Quotes are doubled so the name cannot end the SQL string.
     ''' </summary>
     Public Shared Function checkTmpTableExit(pTmpTable As String) As Boolean
-        Dim result As Boolean = Table(String.Format("Select Case When OBJECT_ID('tempdb..#{0}') IS NOT NULL THEN 1 ELSE 0 END ", Replace(pTmpTable, "'", "''"))).Rows(0)(0)
-        Return result
+        Return Table(String.Format("Select Case When OBJECT_ID('tempdb..#{0}') IS NOT NULL THEN 1 ELSE 0 END ", Replace(pTmpTable, "'", "''"))).Rows(0)(0)
     End Function
 
     ''' <summary>

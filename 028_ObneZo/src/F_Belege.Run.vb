@@ -106,8 +106,7 @@ Partial Public Class F_Belege
 
     Public Function GetSelectedIDs() As String
         ' A single ID is returned as a string, for example "0" for an unsaved voucher.
-        Dim strList As String = CStr(IdBelegeKopf)
-        Return strList
+        Return CStr(IdBelegeKopf)
     End Function
 
     Private Sub RefreshEingabePlicht()

@@ -318,8 +318,7 @@ Partial Public Class c_hab
 
             WaitFormDialog.ShowForm(lLoc.Item("311"), lLoc.Item("205"))
             Try
-                Dim repDxWfp As XtraReport = C_Reports.Get_R_HAB(pReportTemplatePath, pIDs_Kopf)
-                Return repDxWfp
+                Return C_Reports.Get_R_HAB(pReportTemplatePath, pIDs_Kopf)
             Finally
                 WaitFormDialog.CloseForm()
             End Try
