@@ -161,7 +161,7 @@ Partial Public Class c_hab
     End Function
 #End Region
 
-#Region "12.09.2024 Ear_361 TAG 6582 - neues Item CIM bei HAB"
+#Region "12.09.2024 - neues Item CIM bei HAB"
     ''' <summary>
     ''' The custom procedure runs first and can cancel. One linked transport document opens
     ''' directly. Several are offered in a pick list, and cancelling or picking nothing returns
@@ -205,7 +205,7 @@ Partial Public Class c_hab
 
 #End Region
 
-#Region "20.09.2024 TAG 3404 : LOS Neubildung"
+#Region "20.09.2024 : LOS Neubildung"
     ''' <summary>
     ''' Collects free logs of one record and log kind into #LOS. These are logs with no BM_HAB link,
     ''' no invoice link and no IST_FSTUCK class. It then applies the stored lot rules to them in
@@ -359,7 +359,7 @@ Partial Public Class c_hab
     End Function
 #End Region
 
-#Region "06.03.2025 2250 - neues Item Abgeschlossen bei HAB + TAG 3656 : neue Werte 360 + 361 + Stand"
+#Region "06.03.2025 - neues Item Abgeschlossen bei HAB + neue Werte 360 + 361 + Stand"
     ''' <summary>
     ''' pCheckStatus True closes the record and False reopens it. If the custom procedure refuses,
     ''' the return value is the opposite of the requested state, which is the state before the
