@@ -180,7 +180,7 @@ Partial Public Class F_Vertrag
     Private Sub docArtikel_Maximized(ByVal sender As Object, ByVal e As EventArgs) Handles docARTIKEL.Maximized
         rcVertrag.Minimized = True
         rcVertrag.ShowPageHeadersMode = ShowPageHeadersMode.Show
-        CType(sender, Object).Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.False
+        sender.Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.False
     End Sub
 
     Private Sub docArtikel_Restored(ByVal sender As Object, ByVal e As EventArgs) Handles docARTIKEL.Restored
@@ -189,7 +189,7 @@ Partial Public Class F_Vertrag
 
         rcVertrag.Minimized = False
         rcVertrag.ShowPageHeadersMode = ShowPageHeadersMode.Default
-        CType(sender, Object).Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.True
+        sender.Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.True
     End Sub
 
 
@@ -214,8 +214,8 @@ Partial Public Class F_Vertrag
         rcVertrag.Minimized = True
         rcVertrag.ShowPageHeadersMode = ShowPageHeadersMode.Show
 
-        C_Position.LoadUctDX(CType(sender, Object).maximizedcontrol)
-        CType(sender, Object).Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.False
+        C_Position.LoadUctDX(sender.maximizedcontrol)
+        sender.Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.False
     End Sub
 
     Private Sub docZert_Restored(ByVal sender As Object, ByVal e As EventArgs) Handles docZert.Restored
@@ -245,8 +245,8 @@ Partial Public Class F_Vertrag
         rcVertrag.Minimized = False
         rcVertrag.ShowPageHeadersMode = ShowPageHeadersMode.Default
 
-        C_Position.SaveUctDX(CType(sender, Object).maximizedcontrol)
-        CType(sender, Object).Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.True
+        C_Position.SaveUctDX(sender.maximizedcontrol)
+        sender.Properties.AllowDragging = DevExpress.Utils.DefaultBoolean.True
     End Sub
 
 #End Region

@@ -60,8 +60,8 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
             Dim dt = Table(sql0, parasm0) 
             skey =   CInt(dt.Rows(0).Item(0))
         Else
-            If DirectCast(gvLieferdaten, GridView).FocusedRowHandle >= 0 Then
-                skey =   CInt(DirectCast(gvLieferdaten, GridView).GetDataRow(DirectCast(gvLieferdaten, GridView).FocusedRowHandle).Item("ID").ToString)
+            If gvLieferdaten.FocusedRowHandle >= 0 Then
+                skey =   CInt(gvLieferdaten.GetDataRow(gvLieferdaten.FocusedRowHandle).Item("ID").ToString)
             End If
         End If
         
@@ -138,11 +138,11 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
     
     Public Function Save_Vermarktung(ByRef ID_Item As Integer) As Boolean
         ' With no focused row nothing is written, ID_Item stays unchanged and the result is False.
-        If DirectCast(gvLieferdaten, GridView).FocusedRowHandle >= 0 Then
+        If gvLieferdaten.FocusedRowHandle >= 0 Then
             ' Commits a pending cell edit so the DataView holds the latest values.
             gvVermData.CloseEditor()           
             ' An empty ID becomes 0 through the "0" prefix.
-            ID_Item = CInt("0" & DirectCast(gvLieferdaten, GridView).GetDataRow(DirectCast(gvLieferdaten, GridView).FocusedRowHandle).Item("ID").ToString())
+            ID_Item = CInt("0" & gvLieferdaten.GetDataRow(gvLieferdaten.FocusedRowHandle).Item("ID").ToString())
             
             Dim whereItem = "LIEFERSCHEIN_RECH_DATA.ID_LIEFERSCHEIN_DETAIL = " & ID_Item
             dim itemHasInserted As boolean = false
@@ -263,7 +263,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
         ' Dropped so a later call can create the temp table again.
         ExecuteSQL("DROP TABLE #JALVEVIA_ADR")
         If dt_empfA.Rows.Count > 0 Then
-            With DirectCast(gvVermData, DevExpress.XtraGrid.Views.Grid.GridView)
+            With gvVermData
                 ' Batches the cell changes into one grid refresh.
                 .BeginDataUpdate()
                 Dim cnt = .DataRowCount - 1
@@ -291,7 +291,7 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
         Dim rs As Boolean = False
         Dim skey As Integer
 
-        skey = CObj(DirectCast(gvLieferdaten, GridView).GetFocusedRowCellValue("ID")).ToString
+        skey = gvLieferdaten.GetFocusedRowCellValue("ID").ToString
 
         Dim retNBU As Integer = Meldung("SI-GL-01", ucMssgBoxTyp.YesNo, "", "")
         If retNBU = vbYes Then
@@ -304,13 +304,13 @@ Partial Public Class ucBRIRIVO_ControlsLSCHDetail
                 Exit Function
             End Try
             ' The grid row is removed only after the database delete succeeded.
-            DirectCast(gvLieferdaten, GridView).GetFocusedDataRow.Delete()
+            gvLieferdaten.GetFocusedDataRow.Delete()
             ' Lets pending UI messages run before the newly focused row is read.
             Application.DoEvents()
             
-            Dim dr As DataRow = DirectCast(gvLieferdaten, GridView).GetDataRow(DirectCast(gvLieferdaten, GridView).FocusedRowHandle)
+            Dim dr As DataRow = gvLieferdaten.GetDataRow(gvLieferdaten.FocusedRowHandle)
             ' With no row left in focus the grid is refreshed with key 0.
-            If DirectCast(gvLieferdaten, GridView).FocusedRowHandle < 0 Then
+            If gvLieferdaten.FocusedRowHandle < 0 Then
                 skey = 0
             Else
                 skey = dr("ID").ToString()

@@ -75,7 +75,7 @@ Partial Public Class ucHabHDS
     End Sub
 
     Private Sub GoToLosEdit(strIDLos As String)
-        If Not C_Rights.IsNodeReadOnly(CStr("HAB_TAB_LOS")) Then
+        If Not C_Rights.IsNodeReadOnly("HAB_TAB_LOS") Then
 
             Dim strHABCommand As String = ""
             Dim intId_HDS As Integer = 0
@@ -94,7 +94,7 @@ Partial Public Class ucHabHDS
     End Sub
 
     Private Sub GoToPolterEdit(pStrIdPolter As String)
-        If Not C_Rights.IsNodeReadOnly(CStr("HAB_TAB_POLTER")) Then
+        If Not C_Rights.IsNodeReadOnly("HAB_TAB_POLTER") Then
 
             Dim strHABCommand As String = ""
             Dim intId_HDS As Integer = 0
