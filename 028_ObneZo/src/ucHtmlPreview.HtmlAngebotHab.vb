@@ -168,8 +168,7 @@ Partial Public Class ucHtmlPreview
 			from ANGEBOT_KOPF where ANGEBOT_KOPF.ID = {IdItem}"))
 
         ' Tables reach generateHTML in the order they were added above.
-        Dim html As String = generateHTML(ds)
-        Return html
+        Return generateHTML(ds)
 
     End Function
 
@@ -284,8 +283,7 @@ Partial Public Class ucHtmlPreview
                           GROUP BY  T_HOLZSORTE.KURZ, T_HOLZART.KURZ,  T_GKL.KURZ, HAB.LAENGE 
                           ORDER BY  T_HOLZSORTE.KURZ, T_HOLZART.KURZ,  T_GKL.KURZ, HAB.LAENGE"))
 
-        Dim html As String = generateHTML(ds)
-        Return html
+        Return generateHTML(ds)
 
     End Function
 
