@@ -129,7 +129,7 @@ Partial Public Class ucAngebotHolz_edit
         If gvMain.FocusedRowHandle < 0 Or gvMain.FocusedColumn Is Nothing Or bolReadOnly = True Or Not bbiSpeichern.Enabled Then Exit Sub
 
         'Strg-Taste
-        If e.KeyCode = 17 Then
+        If e.KeyCode = Keys.ControlKey Then
             If gvMain.GetFocusedRowCellValue("ID_ANGEBOT_HOLZ_ABSCHLAG").ToString = "" Then
 
                 Select Case gvMain.FocusedColumn.FieldName
