@@ -18,7 +18,7 @@ Partial Public Class C_Delete
         If T_BEITRAGTYP Then
             ' Only a Yes answer (6) starts any delete. Any other answer leaves the database
             ' untouched.
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 ' Split keeps empty and repeated parts, so "3,,3" gives three elements and three
                 ' delete attempts. An empty IDs string still gives one empty element and one
@@ -41,7 +41,7 @@ Partial Public Class C_Delete
                         Catch ex As Exception
                             ' The exception text is placed on a new line between the braces after
                             ' the message key, so the user sees why this entry was kept.
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             ' Rollback ends the open transaction before the loop moves on and
                             ' begins the next one.
                             C_Data.Rollback()
@@ -61,7 +61,7 @@ Partial Public Class C_Delete
     Public Shared Function T_AUFTRAG_STATUS(IDs As String) As Boolean
         T_AUFTRAG_STATUS = True
         If T_AUFTRAG_STATUS Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_AUFTRAG_STATUS) Then
@@ -72,7 +72,7 @@ Partial Public Class C_Delete
                                 C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_AUFTRAG_STATUS = False
                         End Try
@@ -91,7 +91,7 @@ Partial Public Class C_Delete
     Public Shared Function T_AUFTRAG_PRIORITAT(IDs As String) As Boolean
         T_AUFTRAG_PRIORITAT = True
         If T_AUFTRAG_PRIORITAT Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_AUFTRAG_PRIORITAT) Then
@@ -102,7 +102,7 @@ Partial Public Class C_Delete
                                 C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_AUFTRAG_PRIORITAT = False
                         End Try
@@ -120,7 +120,7 @@ Partial Public Class C_Delete
     Public Shared Function T_KAT_WPV(IDs As String) As Boolean
         T_KAT_WPV = True
         If T_KAT_WPV Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_KAT_WPV) Then
@@ -131,7 +131,7 @@ Partial Public Class C_Delete
                                 C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_KAT_WPV = False
                         End Try
@@ -151,7 +151,7 @@ Partial Public Class C_Delete
     Public Shared Function T_MITGLIEDSART(IDs As String) As Boolean
         T_MITGLIEDSART = True
         If T_MITGLIEDSART Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_MITGLIEDSART) Then
@@ -162,7 +162,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_MITGLIEDSART = False
                         End Try
@@ -181,7 +181,7 @@ Partial Public Class C_Delete
     Public Shared Function T_STEUERART(IDs As String) As Boolean
         T_STEUERART = True
         If T_STEUERART Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_STEUERART) Then
@@ -192,7 +192,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_STEUERART = False
                         End Try
@@ -210,7 +210,7 @@ Partial Public Class C_Delete
     Public Shared Function T_WEGEZUSTAND(IDs As String) As Boolean
         T_WEGEZUSTAND = True
         If T_WEGEZUSTAND Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_WEGEZUSTAND) Then
@@ -223,7 +223,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("pID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_WEGEZUSTAND = False
                         End Try
@@ -241,7 +241,7 @@ Partial Public Class C_Delete
     Public Shared Function T_EIGENTUMSART(IDs As String) As Boolean
         T_EIGENTUMSART = True
         If T_EIGENTUMSART Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_EIGENTUMSART) Then
@@ -252,7 +252,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_EIGENTUMSART = False
                         End Try
@@ -271,7 +271,7 @@ Partial Public Class C_Delete
     Public Shared Function T_ZERT_ART(IDs As String) As Boolean
         T_ZERT_ART = True
         If T_ZERT_ART Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_ZERT_ART) Then
@@ -282,7 +282,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_ZERT_ART = False
                         End Try
@@ -300,7 +300,7 @@ Partial Public Class C_Delete
     Public Shared Function T_KAT_JOURNAL(IDs As String) As Boolean
         T_KAT_JOURNAL = True
         If T_KAT_JOURNAL Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_KAT_JOURNAL) Then
@@ -311,7 +311,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_KAT_JOURNAL = False
                         End Try
@@ -331,7 +331,7 @@ Partial Public Class C_Delete
     Public Shared Function T_GESCHAEFTSFALL(IDs As String) As Boolean
         T_GESCHAEFTSFALL = True
         If T_GESCHAEFTSFALL Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_GESCHAEFTSFALL) Then
@@ -344,7 +344,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("pID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_GESCHAEFTSFALL = False
                         End Try
@@ -363,7 +363,7 @@ Partial Public Class C_Delete
     Public Shared Function T_GKL(IDs As String) As Boolean
         T_GKL = True
         If T_GKL Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_GKL) Then
@@ -374,7 +374,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_GKL = False
                         End Try
@@ -392,7 +392,7 @@ Partial Public Class C_Delete
     Public Shared Function T_MONAT(IDs As String) As Boolean
         T_MONAT = True
         If T_MONAT Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_MONAT) Then
@@ -403,7 +403,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_MONAT = False
                         End Try
@@ -423,7 +423,7 @@ Partial Public Class C_Delete
     Public Shared Function T_AUFTRAGSART(ID As Integer) As Boolean
 
         T_AUFTRAGSART = False
-        If Meldung("SI-GL-01", 4) = 6 Then               'MsgBoxResult.Yes
+        If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
             C_Data.BeginTransaction()
             Try
                 C_Data.ExecuteSQL("DELETE FROM T_AUFTRAGSART WHERE ID = " & ID)
@@ -431,7 +431,7 @@ Partial Public Class C_Delete
                 ' Set after Commit, so a Commit that throws leaves the result False.
                 T_AUFTRAGSART = True
             Catch ex As Exception
-                Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                 C_Data.Rollback()
             End Try
         End If
@@ -444,7 +444,7 @@ Partial Public Class C_Delete
     Public Shared Function T_NETTOTAGE(IDs As String) As Boolean
         T_NETTOTAGE = True
         If T_NETTOTAGE Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_NETTOTAGE) Then
@@ -455,7 +455,7 @@ Partial Public Class C_Delete
                              C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_NETTOTAGE = False
                         End Try
@@ -474,7 +474,7 @@ Partial Public Class C_Delete
     Public Shared Function T_LIEFERART(IDs As String) As Boolean
         T_LIEFERART = True
         If T_LIEFERART Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_LIEFERART) Then
@@ -485,7 +485,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_LIEFERART = False
                         End Try
@@ -503,7 +503,7 @@ Partial Public Class C_Delete
     Public Shared Function T_TEXTBAUSTEIN(IDs As String) As Boolean
         T_TEXTBAUSTEIN = True
         If T_TEXTBAUSTEIN Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_TEXTBAUSTEIN) Then
@@ -514,7 +514,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_TEXTBAUSTEIN = False
                         End Try
@@ -532,7 +532,7 @@ Partial Public Class C_Delete
     Public Shared Function T_ABFUHR(IDs As String) As Boolean
         T_ABFUHR = True
         If T_ABFUHR Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_ABFUHR) Then
@@ -543,7 +543,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_ABFUHR = False
                         End Try
@@ -561,7 +561,7 @@ Partial Public Class C_Delete
     Public Shared Function T_ORTSVERBAND_WBV(IDs As String) As Boolean
         T_ORTSVERBAND_WBV = True
         If T_ORTSVERBAND_WBV Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_ORTSVERBAND_WBV) Then
@@ -572,7 +572,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_ORTSVERBAND_WBV = False
                         End Try
@@ -590,7 +590,7 @@ Partial Public Class C_Delete
     Public Shared Function T_ABFUHRSTATUS(IDs As String) As Boolean
         T_ABFUHRSTATUS = True
         If T_ABFUHRSTATUS Then
-            If Meldung("SI-GL-01", 4) = 6 Then
+            If Meldung("SI-GL-01", LanviVo.ucMssgBoxTyp.Abfrage) = MsgBoxResult.Yes Then
                 Dim strArr As String()
                 strArr = Split(IDs, ",")
                 If (T_ABFUHRSTATUS) Then
@@ -601,7 +601,7 @@ Partial Public Class C_Delete
                               C_Data.ParBindInt32("ID", strArr(i)))
                             C_Data.Commit()
                         Catch ex As Exception
-                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", 16)
+                            Meldung("FE-GL-34{" & vbNewLine & ex.Message & "}", LanviVo.ucMssgBoxTyp.Abbruch)
                             C_Data.Rollback()
                             T_ABFUHRSTATUS = False
                         End Try

@@ -195,7 +195,7 @@ Partial Public Class F_A_T_LAGER
         C_MssgBox.textNo = LocList("4037")
 
         strMeId = ""
-        Result = C_MssgBox.Meldung("SI-HE-28", 3, "", "")
+        Result = C_MssgBox.Meldung("SI-HE-28", ucMssgBoxTyp.SicherAbrech, "", "")
         Select Case Result
             Case MsgBoxResult.Yes : bolIstInventur = False
             Case MsgBoxResult.No
@@ -211,7 +211,7 @@ Partial Public Class F_A_T_LAGER
                 ' one.
                 dtTable = C_Data.Table(strSQL)
                 If dtTable.Rows.Count = 0 Then
-                    C_MssgBox.ucMssgBox("Alle Lager sind bereits eingerichtet!", 16, "", "")
+                    C_MssgBox.ucMssgBox("Alle Lager sind bereits eingerichtet!", ucMssgBoxTyp.Fehler, "", "")
                     Exit Sub
                 End If
 
@@ -298,13 +298,13 @@ Partial Public Class F_A_T_LAGER
         If LanviVo.C_Layout.RequiredCheckDX("", Me.gcDetail) = False Then Exit Sub
         'Unique 
         If UniqueKurz() Then
-            C_MssgBox.Meldung("FE-GL-02", 16, "", "")
+            C_MssgBox.Meldung("FE-GL-02", ucMssgBoxTyp.Fehler, "", "")
             Me.uctKurz.Focus()
             Exit Sub
         End If
 
         If UniqueID() = True Then
-            C_MssgBox.Meldung("FE-GL-03", 16, "", "")
+            C_MssgBox.Meldung("FE-GL-03", ucMssgBoxTyp.Fehler, "", "")
             Me.ucnID.Focus()
             Exit Sub
         End If
