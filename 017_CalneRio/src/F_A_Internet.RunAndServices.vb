@@ -291,7 +291,7 @@ Partial Public Class F_A_Internet
 
     End Sub
 
-#Region "EventsPart4"
+#Region "Events"
 
     Private Sub rgAppService_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rgAppService.SelectedIndexChanged
         ' Only the manual choice unlocks the address field.
