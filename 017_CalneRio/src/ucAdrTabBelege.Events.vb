@@ -133,7 +133,7 @@ Partial Public Class ucAdrTabBelege
                                                                    End Using
                                                                    Return sDocumentFullname
                                                                Catch ex As Exception
-                                                                   C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & vbNewLine & "Path: " & sDocumentFullname.ToString & vbNewLine & vbNewLine & ex.Message)
+                                                                   C_MssgBox.ucMssgBox("Fehler: " & vbNewLine & vbNewLine & "Path: " & sDocumentFullname & vbNewLine & vbNewLine & ex.Message)
                                                                    Return ""
                                                                End Try
                                                            End Function)

@@ -161,7 +161,7 @@ Partial Public Class ucAdrTabEUDR
 
         C_Menu.SetRibbonObjectVisibility(rcAdr)
         ' Raised last, so listeners see the final button state.
-        RaiseEvent OnCustomAction(IdAdr, CStr("ENABLEBUTTONS"))
+        RaiseEvent OnCustomAction(IdAdr, "ENABLEBUTTONS")
 
     End Sub
 
