@@ -44,23 +44,23 @@ Partial Public Class F_BRIRIVO_TA_Anderung
         lsTmp = "SELECT BEREITSMELDUNG.ID  " &
         ", BEREITSMELDUNG.NUMMER  " &
         "," & vbTab & " BEREITSMELDUNG.NUMMER_EXTERN " &
-        "[" & Me.ColString(CStr("2228")) & "] " &
+        "[" & Me.ColString("2228") & "] " &
         ", " &
         " BEREITSMELDUNG.DATUM_VON  " &
-        "[" & Me.ColString(CStr("2229")) & "] " &
+        "[" & Me.ColString("2229") & "] " &
         ",BEREITSMELDUNG.DATUM_BIS " &
-        "[" & Me.ColString(CStr("2230")) & "] " &
+        "[" & Me.ColString("2230") & "] " &
         ", " &
         " VERTRAG_KOPF.NUMMER " &
-        "[" & Me.ColString(CStr("2194")) & "]  " &
+        "[" & Me.ColString("2194") & "]  " &
         "," &
         " BEREITSMELDUNG.MENGE_FREIG_ABFRACHT " &
-        "[" & Me.ColString(CStr("2234")) & "] " &
-        ",BEREITSMELDUNG.MENGE_GESAMT [" & Me.ColString(CStr("2233")) & "] " &
-        ",BEREITSMELDUNG.MENGE_TAG [" & Me.ColString(CStr("2235")) & "] " &
+        "[" & Me.ColString("2234") & "] " &
+        ",BEREITSMELDUNG.MENGE_GESAMT [" & Me.ColString("2233") & "] " &
+        ",BEREITSMELDUNG.MENGE_TAG [" & Me.ColString("2235") & "] " &
         ", " &
         " T_ME.KURZ  " &
-        "[" & Me.ColString(CStr("511")) & "]  " &
+        "[" & Me.ColString("511") & "]  " &
         " FROM BEREITSMELDUNG " &
         " LEFT JOIN ( Select SUM(MENGE) As MENGE ,ID_BEREITSMELDUNG FROM TRANSPORTAUFTRAG " &
         " WHERE TRANSPORTAUFTRAG.DATUM_STORNO IS NULL " &
