@@ -117,8 +117,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
     Private Function GetDatumLieferVon() As DateTime
         Dim da_von As Date = GetFirstDayOfWeek(CDate(beiLieferInterval.EditValue))
         ' Drops the time of day, so the range starts at midnight.
-        Dim da_von_New = New DateTime(da_von.Year, da_von.Month, da_von.Day, 0, 0, 0)
-        Return da_von_New
+        Return New DateTime(da_von.Year, da_von.Month, da_von.Day, 0, 0, 0)
     End Function
 
     Private Function GetDatumLieferBis() As DateTime

@@ -246,8 +246,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
                                                          If Not gvHarmPercent Is Nothing Then
                                                              If gvHarmPercent.Columns(ColumName) IsNot Nothing Then
-                                                                 Dim dVal As Decimal = c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(e.RowHandle, ColumName)))
-                                                                 Return dVal
+                                                                 Return c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(e.RowHandle, ColumName)))
                                                              End If
                                                          End If
                                                          Return 0
@@ -353,8 +352,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
                                                         If Not gvHarm Is Nothing Then
                                                             If gvHarm.Columns(ColumName) IsNot Nothing Then
-                                                                Dim dVal As Decimal = CDec(gvHarm.GetRowCellValue(pRowIndex, ColumName))
-                                                                Return dVal
+                                                                Return CDec(gvHarm.GetRowCellValue(pRowIndex, ColumName))
                                                             End If
                                                         End If
                                                         Return 0
@@ -404,8 +402,7 @@ Partial Public Class F_BRIRIVO_TA_PlanWerk
 
                                                             If Not gvHarmPercent Is Nothing Then
                                                                 If gvHarmPercent.Columns(ColumName) IsNot Nothing Then
-                                                                    Dim dVal As Decimal = c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(pRowIndex, ColumName)))
-                                                                    Return dVal
+                                                                    Return c_format.to_decimal(Convert.ToString(gvHarmPercent.GetRowCellValue(pRowIndex, ColumName)))
                                                                 End If
                                                             End If
                                                             Return 0

@@ -465,8 +465,7 @@ Partial Public Class F_HAB
         ' references through ID_HAB_KLST. The F.ID <> HAB.ID condition stops a row from counting
         ' as its own partner.
         Dim str As String = "SELECT HAB.ID FROM HAB INNER Join T_KLST ON T_KLST.IST_KSTUCK=1 And T_KLST.ID = HAB.ID_T_KLST LEFT JOIN HAB F ON F.ID_HAB_KLST = HAB.ID And F.ID <> HAB.ID WHERE F.ID Is NULL AND HAB.ID_HAB_KOPF = " & IdHabKopf
-        Dim bol As Boolean = C_Data.Table(str).Rows.Count > 0
-        Return bol
+        Return C_Data.Table(str).Rows.Count > 0
     End Function
 
     Private Sub uchQuasator_ValueChanged() Handles uchQuasator.ValueChanged
