@@ -139,7 +139,7 @@ Partial Public Class F_HAB_Hoehen
         ' In read-only mode, Enter (key code 13) only moves to the next row, wrapping from the
         ' last row to the first. No row is added or removed.
         If bolReadOnly Then
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 If gv.IsLastRow Then
                     gv.MoveFirst()
                 Else
