@@ -23,7 +23,7 @@ Imports DevExpress.XtraPrinting
 Partial Public Class F_HAB_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-#Region "Mod_20251120"
+#Region "Run"
     ''' <summary>
     ''' Zeigt die Eingabemaske für Habfallayer an
     ''' </summary>
