@@ -1,4 +1,0 @@
-Partial Class F_IZ_Ribb
-    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-End Class
