@@ -111,7 +111,7 @@ Partial Public Class F_Main_Ribb
 
         '==> Selektion (ohne ID ... wird dynamisch behandelt)
         If SelektionWhere <> "" Then
-            bbiTmp = New BarButtonItem(rcMain.Manager, CType("(Selektion)$", String))
+            bbiTmp = New BarButtonItem(rcMain.Manager, "(Selektion)$")
             AddHandler bbiTmp.ItemClick, AddressOf Selection_Changed
             bbiTmp.Tag = SelektionWhere
             bbiTmp.Name = "-1"

@@ -85,7 +85,7 @@ Partial Public Class F_Main_Ribb
                     CType(tmpUserControl, ucCockpit).Dispose()
                 End If
             End If
-            CType(xtpUserControl, XtraTabPage).Controls.Clear()
+            xtpUserControl.Controls.Clear()
 
         End If
 
@@ -99,9 +99,9 @@ Partial Public Class F_Main_Ribb
 
         Dim xObject As Object = Nothing
 
-        If CType(xtpUserControl, XtraTabPage).Controls.Count > 0 Then
-            If TypeOf CType(xtpUserControl, XtraTabPage).Controls(0) Is XtraUserControl Then
-                xObject = CType(xtpUserControl, XtraTabPage).Controls(0)
+        If xtpUserControl.Controls.Count > 0 Then
+            If TypeOf xtpUserControl.Controls(0) Is XtraUserControl Then
+                xObject = xtpUserControl.Controls(0)
             End If
         End If
 

@@ -111,7 +111,7 @@ Partial Public Class F_OBRINO_Massnahme
                 uchDringlichkeit.ValueFillDefault()
 
                 ucdDatum.Value = Now()
-                uctName.Value = C_OBRINO.GetNewNummer(CInt(Id_MassnahmeTyp))
+                uctName.Value = C_OBRINO.GetNewNummer(Id_MassnahmeTyp)
             Else
                 'Einzelbeatbeitung beginnen
                 If pModal AndAlso Not C_Lock.LockOn("ID_OBRINO_KOPF", IdOBRINO_Kopf) Then

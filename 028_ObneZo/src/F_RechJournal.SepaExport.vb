@@ -217,8 +217,8 @@ Partial Public Class F_RechJournal
             sumBetrag += CalbeTra.c_format.to_string(dr("BETRAG_BANKEINZUG"), "0.00")
             Dim x As String = dr("FIRMA").ToString
             If x = "" Then
-                x = dr("NAME").ToString.ToString & _
-                    IIf(dr("NAME").ToString.ToString = "" Or dr("VORNAME").ToString = "", "", " ") & _
+                x = dr("NAME").ToString & _
+                    IIf(dr("NAME").ToString = "" Or dr("VORNAME").ToString = "", "", " ") & _
                     dr("VORNAME").ToString
             End If
             x &= IIf(x = "", "", ", ") & dr("PLZ").ToString
