@@ -241,7 +241,6 @@ Partial Public Class F_Imp_Kopf_JALVEVIA
     Private Function Models() As String
         ' Commits a pending cell edit so the value being typed is included.
         gvMain.CloseEditor()
-        Dim ret As String
         Dim str_modell = "KU_UID" & vbNewLine & KuUID
         str_modell = str_modell & vbNewLine & "MODELS_IMP_KOPF"
         For i = 0 To gvMain.RowCount - 1
@@ -256,8 +255,7 @@ Partial Public Class F_Imp_Kopf_JALVEVIA
             str_modell = str_modell & vbNewLine & uchHabArt.ValueID & vbTab & "HAB.ID_T_HABART" & vbTab
         End If
 
-        ret = str_modell
-        Return ret
+        Return str_modell
     End Function
 #End Region
 

@@ -234,7 +234,6 @@ Partial Public Class F_Imp_Kopf_NG_mobile
     Private Function Models() As String
         ' Commits the open edit, so the last change is part of the model text.
         gvMain.CloseEditor()
-        Dim Res As String
         Dim s As String = "KU_UID" & vbNewLine
         s &= vbNewLine & "MODELS_IMP_KOPF"
         For i As Integer = 0 To gvMain.RowCount - 1
@@ -250,9 +249,7 @@ Partial Public Class F_Imp_Kopf_NG_mobile
         ' so the two must stay in step.
         If uchPreisEinh.ValueID <> "" Then s &= vbNewLine & DorlaVex.C_Data.Table("SELECT TYP FROM T_KAT_ADRESS WHERE ID = " & CLng(uchPreisEinh.ValueID)).Rows(0)(0).ToString & vbTab & "PREISEINH" & vbTab
 
-        Res = s
-
-        Return Res
+        Return s
 
     End Function
 #End Region
