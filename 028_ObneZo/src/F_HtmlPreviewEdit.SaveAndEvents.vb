@@ -65,7 +65,7 @@ Partial Public Class F_HtmlPreviewEdit
 
         Dim dt As DataTable = C_Data.Table(
         "INSERT INTO EINST_HTML_PREVIEW (NODE_TAG, ID_USERS, ID_USERS_ANDERUNG , IST_GLOBAL) " &
-        $" OUTPUT INSERTED.Id VALUES ({_moduleType.ToSQL()}, {C_SharedData.ID_User},{C_SharedData.ID_User}, {If(getConfigType() = 1, 1, 0)})")
+        $" OUTPUT INSERTED.Id VALUES ({_moduleType.ToSQL()}, {C_SharedData.ID_User},{C_SharedData.ID_User}, {If(getConfigType() = configGlobal, 1, 0)})")
 
         ' OUTPUT INSERTED.Id returns the new key from the same statement. An empty result maps to
         ' 0, which SaveAll reads as failure.

@@ -102,10 +102,10 @@ Partial Public Class F_HtmlPreviewEdit
                            End Function
 
 
-        Dim configType As Integer = 0
+        Dim configType As Integer = configDefault
 
         If loadDefault Then
-            configType = 0
+            configType = configDefault
             ' The query lists personal rows before shared ones, so the first row not flagged
             ' UNZULASSIG picks a personal layout over a shared one. If no row qualifies, the type
             ' stays 0 (built-in default).
@@ -114,13 +114,13 @@ Partial Public Class F_HtmlPreviewEdit
                     If dtModels.Rows(i)("UNZULASSIG") Then Continue For
 
                     Dim isGlobal As Boolean = CBool(dtModels.Rows(i)("IST_GLOBAL"))
-                    configType = If(isGlobal, 1, 2)
+                    configType = If(isGlobal, configGlobal, configUser)
                     Exit For
                 Next
             End If
         Else
             ' On a reload the current type is kept. A Tag of Nothing falls back to 0.
-            configType = If(bsiModell.Tag Is Nothing, 0, CInt(bsiModell.Tag))
+            configType = If(bsiModell.Tag Is Nothing, configDefault, CInt(bsiModell.Tag))
         End If
 
         ' The items are recreated on every call, so links are cleared first to avoid duplicates.
@@ -130,13 +130,13 @@ Partial Public Class F_HtmlPreviewEdit
 
         ' Tag holds the config type (0 default, 1 shared, 2 personal) and Name holds the config
         ' ID. ID 0 makes RefreshSections load the module's built-in sections.
-        Dim bbiNone = New BarButtonItem(rcTabelle.Manager, colString.Item("5255")) With {.Name = 0, .Tag = 0}
+        Dim bbiNone = New BarButtonItem(rcTabelle.Manager, colString.Item("5255")) With {.Name = 0, .Tag = configDefault}
         bbiNone.ImageOptions.ImageKey = "definednameuseinformula"
 
-        Dim bbiGlobal = New BarButtonItem(rcTabelle.Manager, colString.Item("5256")) With {.Name = newModelName(True), .Tag = 1}
+        Dim bbiGlobal = New BarButtonItem(rcTabelle.Manager, colString.Item("5256")) With {.Name = newModelName(True), .Tag = configGlobal}
         bbiGlobal.ImageOptions.ImageKey = "bo_department"
 
-        Dim bbiLocal = New BarButtonItem(rcTabelle.Manager, colString.Item("5257")) With {.Name = newModelName(False), .Tag = 2}
+        Dim bbiLocal = New BarButtonItem(rcTabelle.Manager, colString.Item("5257")) With {.Name = newModelName(False), .Tag = configUser}
         bbiLocal.ImageOptions.ImageKey = "bo_lead"
 
         bsiModell.AddItem(bbiNone)
@@ -205,8 +205,8 @@ Partial Public Class F_HtmlPreviewEdit
     Private Function AllowEditConfigType() As Boolean
         Select Case getConfigType()
 
-            Case 2 : Return True
-            Case 1 : Return _allowGlobalModel
+            Case configUser : Return True
+            Case configGlobal : Return _allowGlobalModel
 
             Case Else : Return False
 
@@ -220,7 +220,7 @@ Partial Public Class F_HtmlPreviewEdit
         bciUnzulassig.Checked = False
 
         ' The built-in default has no database row, so UNZULASSIG stays unchecked.
-        If getConfigType() = 0 Then
+        If getConfigType() = configDefault Then
 
         Else
 
