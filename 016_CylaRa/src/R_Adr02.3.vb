@@ -1,6 +1,0 @@
-Imports DevExpress.XtraReports.UI
-
-Partial Public Class R_Adr02
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
