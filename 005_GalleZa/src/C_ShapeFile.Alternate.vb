@@ -49,8 +49,8 @@ Public Class C_ShapeFile
         dataSHP.Columns.Add("GEO_TYP", GetType(String))
         For fs = 0 To shp.Features.Count - 1
             Dim geostring As String = shp.Features(fs).Geometry.AsText
-            If geostring.ToString.Contains(" Z(") Then
-                geostring = ConvertTo2D(geostring.ToString)
+            If geostring.Contains(" Z(") Then
+                geostring = ConvertTo2D(geostring)
             End If
             ' Features without a matching attribute row get no SQL_GEO or GEO_TYP value.
             If fs <= dataSHP.Rows.Count - 1 Then

@@ -52,8 +52,8 @@ Public Class C_ShapeFile
         For intFeature = 0 To shp.Features.Count - 1
 
             Dim textWKT As String = shp.Features(intFeature).Geometry.AsText
-            If textWKT.ToString.Contains(" Z(") Then
-                textWKT = ConvertTo2D(textWKT.ToString)
+            If textWKT.Contains(" Z(") Then
+                textWKT = ConvertTo2D(textWKT)
             End If
 
             ' Features with no matching row are skipped.

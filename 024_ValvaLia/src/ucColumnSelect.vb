@@ -834,12 +834,12 @@ Public Class ucColumnSelect
             Exit Sub
         End If
 
-        If IsNothing(CType(Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1), Object)) Then
+        If IsNothing(Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1)) Then
             Me.teLong.Text = ""
             Me.lcCustLong.Text = ""
         Else
-            Me.teLong.Text = DirectCast(Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1), Object).ToString()
-            Me.lcCustLong.Text = DirectCast(Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1), Object).ToString()
+            Me.teLong.Text = Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1).ToString()
+            Me.lcCustLong.Text = Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Item(1).ToString()
         End If
         Me.teLong.Tag = Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Tag
         Me.lcCustLong.Tag = Me.tlFields.Selection(Me.tlFields.Selection.Count - 1).Tag

@@ -380,7 +380,7 @@ Public Class ucPathChooser
         If MyBase.DesignMode Then
             If _ValueCaptionOnTop Then
                 MyBase.Height = 40
-                MyBase.Width = IIf(_ValueWidth = 0, CInt(360), _ValueWidth)
+                MyBase.Width = IIf(_ValueWidth = 0, 360, _ValueWidth)
                 txtValue.Left = 0
                 txtValue.Top = MyBase.Height / 2
                 txtValue.Height = MyBase.Height / 2
@@ -388,7 +388,7 @@ Public Class ucPathChooser
                 lbHeader.Width = MyBase.Width
             ElseIf Not _ValueCaptionVisible Then
                 MyBase.Height = 20
-                MyBase.Width = IIf(_ValueWidth = 0, CInt(360), _ValueWidth)
+                MyBase.Width = IIf(_ValueWidth = 0, 360, _ValueWidth)
                 txtValue.Left = 0
                 txtValue.Top = 0
                 txtValue.Height = MyBase.Height
