@@ -91,7 +91,6 @@ Public Class C_ShapeFile
         Dim replacement As String = "$1 $2"
 
         ' Remove the Z value using regex replacement
-        Dim wkt2DPoints As String = Regex.Replace(wkt2D, pattern, replacement)
-        Return wkt2DPoints
+        Return Regex.Replace(wkt2D, pattern, replacement)
     End Function
 End Class

@@ -702,9 +702,7 @@ Public Class ucColumnSelect
 
     Private Function FindGroupSuffixByColumnTag(ByVal strColumnTag As String) As String
         ' "GENCOL".Length + 1 is 7, the first character of the id.
-        Dim returnValue As String = FindGroupSuffixByColumnID(Mid(strColumnTag, "GENCOL".Length + 1))
-
-        Return returnValue
+        Return FindGroupSuffixByColumnID(Mid(strColumnTag, "GENCOL".Length + 1))
     End Function
     Private Function FindGroupSuffixByColumnID(ByVal ColumnId As String) As String
         Dim groupSuffix = (From c In lColumns

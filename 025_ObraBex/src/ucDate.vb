@@ -75,8 +75,7 @@ Partial Public Class ucDate
     <DefaultValue("Caption")> _
     Public Property ValueCaption As String
         Get
-            Dim caption = Me.lbHeader.Text
-            Return caption
+            Return Me.lbHeader.Text
         End Get
         Set(value As String)
             Me.lbHeader.Text = value
@@ -86,8 +85,7 @@ Partial Public Class ucDate
     <DefaultValue(True)> _
     Public Property ValueCaptionVisible As Boolean
         Get
-            Dim returnCaption = _ValueCaptionVisible
-            Return returnCaption
+            Return _ValueCaptionVisible
         End Get
         Set(value As Boolean)
             Me._ValueCaptionVisible = value
@@ -106,8 +104,7 @@ Partial Public Class ucDate
     <DefaultValue("")> _
     Public Property ValueCaptionToolTip As String
         Get
-            Dim returnToolTip = Me.lbHeader.ToolTip
-            Return returnToolTip
+            Return Me.lbHeader.ToolTip
         End Get
         Set(value As String)
             Me.lbHeader.ToolTip = value
@@ -118,8 +115,7 @@ Partial Public Class ucDate
     <DefaultValue(True)> _
     Public Property ValueEnabled As Boolean
         Get
-            Dim returnEnabled = _ValueEnabled
-            Return returnEnabled
+            Return _ValueEnabled
         End Get
         Set(value As Boolean)
             Me._ValueEnabled = value
@@ -136,8 +132,7 @@ Partial Public Class ucDate
     <DefaultValue(False)> _
     Public Property ValueCaptionOnTop As Boolean
         Get
-            Dim returnCaptionOnTop = _ValueCaptionOnTop
-            Return returnCaptionOnTop
+            Return _ValueCaptionOnTop
         End Get
         Set(value As Boolean)
             Me._ValueCaptionOnTop = value
@@ -172,8 +167,7 @@ Partial Public Class ucDate
     <DefaultValue(True)> _
     Public Property ValueLongVisible As Boolean
         Get
-            Dim returnLongVisible = _ValueLongVisible
-            Return returnLongVisible
+            Return _ValueLongVisible
         End Get
         Set(value As Boolean)
             Me._ValueLongVisible = value
@@ -184,8 +178,7 @@ Partial Public Class ucDate
     <DefaultValue(False)> _
     Public Property ValueRequired As Boolean
         Get
-            Dim returnRequired = _ValueRequired
-            Return returnRequired
+            Return _ValueRequired
         End Get
         Set(value As Boolean)
             Me._ValueRequired = value
@@ -196,8 +189,7 @@ Partial Public Class ucDate
     <DefaultValue(False)> _
     Public Property ValueLock As Boolean
         Get
-            Dim returnLock = _ValueLock
-            Return returnLock
+            Return _ValueLock
         End Get
         Set(value As Boolean)
             Me._ValueLock = value

@@ -75,8 +75,7 @@ Partial Public Class ucRTF
     <System.ComponentModel.DefaultValue("")>
     Public Property ValueCaption As String
         Get
-            Dim strCaption As String = gcValue.Text
-            Return strCaption
+            Return gcValue.Text
         End Get
         Set(ByVal Value As String)
             gcValue.Text = Value
