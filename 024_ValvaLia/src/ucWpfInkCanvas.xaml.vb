@@ -1,16 +1,12 @@
 Imports System.Windows.Controls
 
 Public Class ucWpfInkCanvas
-
-
     ''' <summary>
-    ''' Returns the live canvas itself, so host edits change the shown strokes.
+    ''' Exposes the XAML-declared InkCanvas so callers can read its Strokes.
     ''' </summary>
-    Public ReadOnly Property CanvasInk() As InkCanvas
+    Public ReadOnly Property CanvasInk As InkCanvas
         Get
             Return inkSignCanvas
         End Get
     End Property
-
-
 End Class

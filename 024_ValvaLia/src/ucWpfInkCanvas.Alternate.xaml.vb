@@ -1,12 +1,16 @@
 Imports System.Windows.Controls
 
 Public Class ucWpfInkCanvas
+
+
     ''' <summary>
-    ''' Exposes the XAML-declared InkCanvas so callers can read its Strokes.
+    ''' Returns the live canvas itself, so host edits change the shown strokes.
     ''' </summary>
-    Public ReadOnly Property CanvasInk As InkCanvas
+    Public ReadOnly Property CanvasInk() As InkCanvas
         Get
             Return inkSignCanvas
         End Get
     End Property
+
+
 End Class
