@@ -177,8 +177,8 @@ Public Class AddressPlanJobsTests
         Next
         Dim taken As Boolean = True
         Dim failures = InMainWindow(Function(f)
-                                        AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "TERMINPLAN", False),
-                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Terminplan)(Sub(w)
+                                        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "TERMINPLAN", False),
+                                            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Terminplan)(Sub(w)
                                                                                                    LogistikJobsTests.Click(w, "bbiBearbeiten")
                                                                                                    taken = CBool(w.GetType().GetMethod("HandleTerminPlanAdd", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(w, {New Global.ObneZo.PlanItem(1, 1), Date.Today}))
                                                                                                    LogistikJobsTests.Click(w, "bbiSpeichern")
@@ -241,13 +241,13 @@ Public Class AddressPlanJobsTests
                        w.Close()
                    End Sub
         Dim failures = InMainWindow(Function(f)
-                                        AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "LAGER_GRUPPE1", 2, False),
-                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager)(Sub(w)
+                                        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "LAGER_GRUPPE1", 2, False),
+                                            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager)(Sub(w)
                                                                                          LogistikJobsTests.M(w, "beiBuchungen").EditValue = New Date(2026, 1, 1) ' the bookings since
                                                                                          open(w, "gvZugang")
                                                                                      End Sub),
-                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) open(w, "gvLager")),
-                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
+                                            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) open(w, "gvLager")),
+                                            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
                                                                                                       CType(LogistikJobsTests.M(w, "gvLager"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
                                                                                                       LogistikJobsTests.Click(w, "bbiBearbeiten")
                                                                                                       Dim menge = LogistikJobsTests.M(w, "ucnMenge1") ' typed in and left, as a user does

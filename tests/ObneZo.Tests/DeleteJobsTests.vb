@@ -32,9 +32,9 @@ Public Class DeleteJobsTests
                                 ImportJobsTests.FocusNode(f, "BM")
                                 Dim listed = ImportJobsTests.Listed(f, "ID")
                                 If listed.Count <> 1 Then Return New List(Of String) From {"listed: " & String.Join(",", listed)}
-                                ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
+                                ClickRow(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
                                 pBefore(f)
-                                AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiLoschen").PerformClick()
+                                AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiLoschen").PerformClick()
                                 For Each o In Application.OpenForms.OfType(Of Global.ObneZo.F_BM)().ToList()
                                     o.Close()
                                 Next

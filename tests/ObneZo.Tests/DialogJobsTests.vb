@@ -52,8 +52,8 @@ Public Class DialogJobsTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, VORNAME) VALUES (N'1001', N'FI', N'Fichte', N'Anna')")
         Dim shown As String = ""
         Dim failures = InMainWindow(Function(m)
-                                        AdrJobs3Tests.WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, 1, False, CalneRio.C_Adr.TabDokumente),
-                                                                AdrJobs3Tests.StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
+                                        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, 1, False, CalneRio.C_Adr.TabDokumente),
+                                                                AdrEditOfficeCalendarJobsTests.StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
                                                                                                                               Messages()
                                                                                                                               Try
                                                                                                                                   pStep(w.Controls(0))
@@ -74,12 +74,12 @@ Public Class DialogJobsTests
         IO.File.WriteAllText(file, "Parzelle 12/3")
         Dim listed As String = ""
         Dim shown = OnDocumentsTab(Sub(uc)
-                                       AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(uc, "bbiNeu"), OpenFile(file))
-                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvDokumente")
+                                       AdrEditOfficeCalendarJobsTests.WithSteps(Sub() AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu"), OpenFile(file))
+                                       Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvDokumente")
                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "DOKUMENT").ToString))
                                        Dim stored = DorlaVex.C_Data.VarBinaryValue("SELECT DOKUMENT_FILE FROM ADR_DOKUMENTE WHERE ID_ADR = 1")
                                        listed &= ";" & Text.Encoding.UTF8.GetString(stored, 0, stored.Length - 1) ' one byte more than the file, as the tab stores it
-                                       AdrJobs3Tests.Click(uc, "bbiLoschen")
+                                       AdrEditOfficeCalendarJobsTests.Click(uc, "bbiLoschen")
                                        listed &= "/" & gv.RowCount
                                    End Sub)
         Assert.Equal("Lageplan 12.txt;Parzelle 12/3/0", listed)
@@ -95,7 +95,7 @@ Public Class DialogJobsTests
                                    DorlaVex.C_Data.ParBindVarBinary("F", Text.Encoding.UTF8.GetBytes("Parzelle 12/3" & vbNullChar)))
         ' Bearbeiten on the listed document opens its copy in the temp folder; the copy is changed, then the tab closed.
         OnDocumentsTab(Sub(uc)
-                           AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                           AdrEditOfficeCalendarJobsTests.Click(uc, "bbiBearbeiten")
                            Dim copy As String = Path.Combine(_dir, "Lageplan 12.txt")
                            File.WriteAllText(copy, "Parzelle 12/4")
                            File.SetLastWriteTime(copy, Date.Now.AddMinutes(1))
@@ -109,7 +109,7 @@ Public Class DialogJobsTests
     <Fact>
     Public Sub DocumentsTab_WithoutTheWriteRight_NewIsRefused()
         DorlaVex.C_Data.ExecuteSQL("UPDATE USERS_TREEVIEW SET SCHREIBEN = 0 WHERE ID_USERS = 1 AND TREEVIEW = N'ADR_TAB_DOKUMENTE'")
-        Dim shown = OnDocumentsTab(Sub(uc) AdrJobs3Tests.Click(uc, "bbiNeu")) ' no dialog opens
+        Dim shown = OnDocumentsTab(Sub(uc) AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")) ' no dialog opens
         Assert.Contains("FE-G1-25", shown)
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM ADR_DOKUMENTE").Rows.Count)
     End Sub
@@ -123,16 +123,16 @@ Public Class DialogJobsTests
                                    "<wpt lat=""" & pLat & """ lon=""" & pLon & """><time>2026-05-04T08:00:00Z</time><name>Grenzstein 7</name></wpt></gpx>")
         Dim listed As String = "", shown As String = ""
         Dim failures = InMainWindow(Function(m)
-                                        AdrJobs3Tests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "BEV_ABFRAGEN", False),
-                                            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVSchnitstelle)(Sub(f)
+                                        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(m, "BEV_ABFRAGEN", False),
+                                            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_BEVSchnitstelle)(Sub(f)
                                                 Messages()
                                                 Try
-                                                    AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(f, "bbiImpGPX"), OpenFile(file),
-                                                        AdrJobs3Tests.StepOn(Of Global.ObneZo.F_BEVImpGPX)(Sub(g)
-                                                                                                              AdrJobs3Tests.Click(g, "bbiAuswahl")
+                                                    AdrEditOfficeCalendarJobsTests.WithSteps(Sub() AdrEditOfficeCalendarJobsTests.Click(f, "bbiImpGPX"), OpenFile(file),
+                                                        AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_BEVImpGPX)(Sub(g)
+                                                                                                              AdrEditOfficeCalendarJobsTests.Click(g, "bbiAuswahl")
                                                                                                               If g.Visible Then g.Close() ' refused: the user closes the list
                                                                                                           End Sub))
-                                                    Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvAbfragen")
+                                                    Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvAbfragen")
                                                     listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "BEM_KURZ").ToString & String.Format(Globalization.CultureInfo.InvariantCulture, ";{0};{1}", gv.GetRowCellValue(r, "LATITUDE"), gv.GetRowCellValue(r, "LONGITUDE"))))
                                                 Finally
                                                     shown = Messages()

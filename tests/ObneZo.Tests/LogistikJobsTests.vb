@@ -277,7 +277,7 @@ Public Class LogistikJobsTests
         Dim failures As New List(Of Exception)
         InNode(Of Global.ObneZo.F_BRIRIVO_Anlieferbestatig)("ANLIEFERBESTAETIGUNG", 0,
             Sub(f)
-                Using tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_Adresse_Suchen)(
+                Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_Adresse_Suchen)(
                     Sub(s)
                         Dim l = CType(M(s, "clbcKategorie"), DevExpress.XtraEditors.CheckedListBoxControl)
                         Dim gv = CType(M(s, "gvAdresse"), DevExpress.XtraGrid.Views.Grid.GridView)
@@ -429,7 +429,7 @@ Public Class LogistikJobsTests
                 Click(f, "bbiBearbeiten")
                 Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
                 Try
-                    Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_Stapel)(
+                    Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_BRIRIVO_Stapel)(
                         Sub(st)
                             Click(st, "bbiBearbeiten")
                             Dim gv = CType(M(st, "gvStapel"), DevExpress.XtraGrid.Views.Grid.GridView)

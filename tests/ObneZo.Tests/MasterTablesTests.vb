@@ -60,13 +60,13 @@ Public Class MasterTablesTests
         Dim refused As String = ""
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of T)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of T)(
                                             Sub(d)
                                                 Try
                                                     pSteps(d)
                                                     refused = Messages()
                                                 Finally
-                                                    AdrJobs3Tests.Click(d, "bbiAbbrechen")
+                                                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiAbbrechen")
                                                 End Try
                                             End Sub, failure)
                                         Try
@@ -85,12 +85,12 @@ Public Class MasterTablesTests
     Public Sub GenericTable_RowSaved_ATakenShortNameRefused()
         Dim refused = InTable(Of CalneRio.F_A_T_TableUni)("TABELLE", 64, ' the road conditions, a table of the generic editor
                               Sub(d)
-                                  Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                  Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
                                   For Each lang In {"Befestigt", "Befestigt Nord"} ' the second time the same short name
-                                      AdrJobs3Tests.Click(d, "bbiNeu")
+                                      AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                       m("uctTabelleKurz").Value = "BEF"
                                       m("uctTabelleLang").Value = lang
-                                      AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                      AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                   Next
                               End Sub)
         Assert.Contains("FE-SD-01", refused)
@@ -102,14 +102,14 @@ Public Class MasterTablesTests
         Dim listed As Integer
         Dim refused = InTable(Of CalneRio.F_A_T_EIGENTUMSART)("TABELLE", 13, ' the kinds of ownership, a table with its own form
                               Sub(d)
-                                  Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                  Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
                                   For Each nr In {"1", "2"} ' the second time the same short name
-                                      AdrJobs3Tests.Click(d, "bbiNeu")
+                                      AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                       m("ucnNummer").Value = nr
                                       m("uctKurz").Value = "PRIV"
                                       m("uctLang").Value = "Privatwald"
-                                      AdrJobs3Tests.Click(d, "bbiSpeichern")
-                                      If nr = "1" Then listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvEigentumsart").DataRowCount
+                                      AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
+                                      If nr = "1" Then listed = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvEigentumsart").DataRowCount
                                   Next
                               End Sub)
         Assert.Contains("FE-GL-05", refused)
@@ -121,12 +121,12 @@ Public Class MasterTablesTests
     Public Sub AdditionalText_SavedWithItsLongTextAndSlot()
         InTable(Of CalneRio.F_A_T_ZUSTEXTE)("TABELLE", 58, ' the additional texts that invoices, offers and notices offer
                 Sub(d)
-                    Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
-                    AdrJobs3Tests.Click(d, "bbiNeu")
+                    Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
+                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                     m("uctKurz").Value = "HINW"
                     m("uctLang").Value = "Hinweis"
                     m("uccFurZustext1").ValueChecked = True
-                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                 End Sub)
         Assert.Equal({"HINW Hinweis True"}, DorlaVex.C_Data.Table("SELECT KURZ, LANG, FUR_ZUSTEXT_1 FROM T_ZUSTEXTE").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2)).ToArray())
     End Sub
@@ -137,9 +137,9 @@ Public Class MasterTablesTests
         Dim focused As String = ""
         Dim shown = InTable(Of CalneRio.F_A_T_HOLZART)("TABELLE", 23, ' the tree species, a table with its own form
                             Sub(d)
-                                ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHolzart"), 1)
-                                AdrJobs3Tests.Click(d, "bbiLoschen")
-                                focused = AdrJobs3Tests.Field(Of Object)(d, "uctKurz").Value.ToString
+                                ClickRow(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHolzart"), 1)
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiLoschen")
+                                focused = AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, "uctKurz").Value.ToString
                             End Sub)
         Assert.Contains("SI-GL-01", shown) ' asked first
         Assert.Equal("FI", focused)
@@ -152,13 +152,13 @@ Public Class MasterTablesTests
         Dim listed As String = ""
         Dim shown = InTable(Of CalneRio.F_A_T_WAREN_GR)("TABELLE", 55, ' the goods groups, their unit picked from the units of measure
                             Sub(d)
-                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
-                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                 m("uctNummer").Value = "10"
                                 m("uctLang").Value = "Rundholz"
                                 m("uchWarenEinh").ValueFillByID("1")
-                                AdrJobs3Tests.Click(d, "bbiSpeichern")
-                                listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvGruppe").GetRowCellValue(0, "T_ME_KURZ").ToString
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
+                                listed = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvGruppe").GetRowCellValue(0, "T_ME_KURZ").ToString
                             End Sub)
         Assert.Equal("", shown)
         Assert.Equal("fm", listed)
@@ -170,16 +170,16 @@ Public Class MasterTablesTests
         Dim listed As Integer
         Dim shown = InTable(Of CalneRio.F_A_T_KAT_ADRESSE)("TABELLE", 8, ' the address categories, a form over its own repository
                             Sub(d)
-                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
-                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                 m("uctTabelleNummer").Value = "7"
                                 m("uctTabelleKurz").Value = "SAEGE"
                                 m("uctTabelleLang").Value = "Sägewerke"
                                 m("uctTyp").Value = "SW"
                                 m("ucnAdrNrVon").Value = "70000"
                                 m("ucnAdrNrBis").Value = "79999"
-                                AdrJobs3Tests.Click(d, "bbiSpeichern")
-                                listed = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvData").DataRowCount
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
+                                listed = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(d, "gvData").DataRowCount
                             End Sub)
         Assert.Equal("", shown)
         Assert.Equal(1, listed)
@@ -192,12 +192,12 @@ Public Class MasterTablesTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_MWST (KURZ, LANG, PROZENT, ID_T_NATIONEN, STEUERCODE) VALUES (N'AT20', N'Österreich 20 %', 20, (SELECT ID FROM T_NATIONEN WHERE KURZ_INTER = N'AT'), N'S20')")
         Dim shown = InTable(Of CalneRio.F_A_T_MWST)("TABELLE", 35, ' the VAT rates, the Austrian one focused
                             Sub(d)
-                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
-                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                 m("uctKurz").Value = "DE19"
                                 m("uctLang").Value = "Deutschland 19 %"
                                 m("ucnProzent").Value = "19"
-                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                             End Sub)
         Assert.Equal("", shown)
         Dim saved = DorlaVex.C_Data.Table("SELECT ID_T_NATIONEN, STEUERCODE FROM T_MWST WHERE KURZ = N'DE19'").Rows
@@ -210,14 +210,14 @@ Public Class MasterTablesTests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KLR_GRUPPE (ID, NUMMER, LANG, ID_T_KLR_TABELLE, STANDART) VALUES (1, '1', N'Forstbetrieb', 1, 1), (2, '1', N'Material', 2, 1)")
         Dim shown = InTable(Of CalneRio.F_A_T_KLR_GRUPPE)("TABELLE_KLR", 5, ' the cost accounting groups, by table
                             Sub(d)
-                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
                                 m("uchKLRTable").ValueFillByID("1") ' the groups of the operation numbers, picked as the lookup reports it
                                 GetType(CalneRio.F_A_T_KLR_GRUPPE).GetMethod("uchKLRTable_ValueChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, Nothing)
-                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                 m("ucnNummer").Value = "2"
                                 m("uctLang").Value = "Holzernte"
                                 m("uccStandart").ValueChecked = True
-                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                             End Sub)
         Assert.Equal("", shown)
         Assert.Equal({"1 0", "2 1", "3 1"}, DorlaVex.C_Data.Table("SELECT ID, STANDART FROM T_KLR_GRUPPE ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & If(CBool(r(1)), 1, 0)).ToArray())
@@ -235,26 +235,26 @@ Public Class MasterTablesTests
                                       Dim p = Application.OpenForms.OfType(Of Global.ObneZo.F_LoginPassword)().FirstOrDefault()
                                       If p Is Nothing OrElse Not p.Visible Then Return
                                       password.Stop()
-                                      AdrJobs3Tests.Field(Of Object)(p, "txtNewPassword").Value = "Fi$chte-Polter-2026"
-                                      AdrJobs3Tests.Field(Of Object)(p, "txtNew2Password").Value = "Fi$chte-Polter-2026"
-                                      p.BeginInvoke(New Action(AddressOf AdrJobs3Tests.Field(Of Button)(p, "bOK").PerformClick))
+                                      AdrEditOfficeCalendarJobsTests.Field(Of Object)(p, "txtNewPassword").Value = "Fi$chte-Polter-2026"
+                                      AdrEditOfficeCalendarJobsTests.Field(Of Object)(p, "txtNew2Password").Value = "Fi$chte-Polter-2026"
+                                      p.BeginInvoke(New Action(AddressOf AdrEditOfficeCalendarJobsTests.Field(Of Button)(p, "bOK").PerformClick))
                                   End Sub
         password.Start()
         Try
             Dim failure As New List(Of Exception)
             Dim failures = InMainWindow(Function(f)
-                                            Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BenutzerN)(
+                                            Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_BenutzerN)(
                                                 Sub(d)
                                                     Try
-                                                        AdrJobs3Tests.Click(d, "bbiBearbeiten")
-                                                        AdrJobs3Tests.Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(d, "clbcProperty").Items("CUSTOM_NODE_EDIT").CheckState = CheckState.Checked
-                                                        Dim mail = AdrJobs3Tests.Field(Of Object)(d, "ucMailUser") ' the user's own mail account, which the form asks for
-                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailMailFrom").Value = "admin@forst.example"
-                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailUsername").Value = "admin"
-                                                        AdrJobs3Tests.Field(Of Object)(mail, "uctMailPassword").Value = "Mail-2026"
-                                                        AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                        AdrEditOfficeCalendarJobsTests.Click(d, "bbiBearbeiten")
+                                                        AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraEditors.CheckedListBoxControl)(d, "clbcProperty").Items("CUSTOM_NODE_EDIT").CheckState = CheckState.Checked
+                                                        Dim mail = AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, "ucMailUser") ' the user's own mail account, which the form asks for
+                                                        AdrEditOfficeCalendarJobsTests.Field(Of Object)(mail, "uctMailMailFrom").Value = "admin@forst.example"
+                                                        AdrEditOfficeCalendarJobsTests.Field(Of Object)(mail, "uctMailUsername").Value = "admin"
+                                                        AdrEditOfficeCalendarJobsTests.Field(Of Object)(mail, "uctMailPassword").Value = "Mail-2026"
+                                                        AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                                     Catch
-                                                        AdrJobs3Tests.Click(d, "bbiAbbrechen") ' else the form, still editing, stays open
+                                                        AdrEditOfficeCalendarJobsTests.Click(d, "bbiAbbrechen") ' else the form, still editing, stays open
                                                         Throw
                                                     End Try
                                                 End Sub, failure)
@@ -265,8 +265,8 @@ Public Class MasterTablesTests
                                             End Try
                                             LanreTo.C_AppSettings.LoadSettings(False) ' as the next start reads the user's settings
                                             ' The user's right-click on the first group's header.
-                                            Dim nbc = AdrJobs3Tests.Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
-                                            Dim menu = AdrJobs3Tests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode")
+                                            Dim nbc = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraNavBar.NavBarControl)(f, "nbc")
+                                            Dim menu = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmNode")
                                             Dim mouse = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                             mouse.Invoke(nbc, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
                                             menuItems = menu.ItemLinks.Count

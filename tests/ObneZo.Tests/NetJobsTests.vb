@@ -185,7 +185,7 @@ Public Class NetJobsTests
                                                 Dim tl = CType(w.Controls.Find("tlOutlook", True).Single(), DevExpress.XtraTreeList.TreeList)
                                                 tl.FocusedNode = tl.FindNodes(Function(n) "INBOX".Equals(n.Tag)).Single()
                                                 CType(w.Controls.Find("uccOhnePrufung", True).Single().Controls.Find("cbValue", True).Single(), CheckBox).Checked = False
-                                                AdrJobs3Tests.Click(w, "bbiImport")
+                                                AdrEditOfficeCalendarJobsTests.Click(w, "bbiImport")
                                             Catch ex As Exception
                                                 _failure = ex
                                             End Try
@@ -195,9 +195,9 @@ Public Class NetJobsTests
                 Assert.Empty(InMainWindow(Function(f)
                                  ClickInNode(f, "ADR_ALL", "bbiBearbeitenQuick")
                                  Dim dm = Application.OpenForms.OfType(Of CalneRio.F_AdresseDM)().Single()
-                                 AdrJobs3Tests.Click(dm, "bbiEmailImport")
-                                 Dim journal = AdrJobs3Tests.Field(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dm, "docJournal").Control
-                                 rows = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(journal, "vgc").DataSource, DataTable).Rows.Count
+                                 AdrEditOfficeCalendarJobsTests.Click(dm, "bbiEmailImport")
+                                 Dim journal = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.Docking2010.Views.Widget.Document)(dm, "docJournal").Control
+                                 rows = DirectCast(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(journal, "vgc").DataSource, DataTable).Rows.Count
                                  dm.Close()
                                  Return New List(Of String)
                              End Function))

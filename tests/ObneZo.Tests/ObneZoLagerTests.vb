@@ -86,26 +86,26 @@ Public Class ObneZoLagerTests
         Next
         Dim offered As String = ""
         ' Store 2's booking header 1: Hinzufügen offers its source stores (the harvest entry, id 0, first); Quelle is picked.
-        AdrJobs3Tests.WithSteps(Sub() AsUser(Sub()
+        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() AsUser(Sub()
                                                  Using f As New Global.ObneZo.F_Lager_Kopf()
                                                      f.Run(1, 2, False)
                                                  End Using
                                              End Sub),
-            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) CType(LogistikJobsTests.M(w, "sbAdd"), DevExpress.XtraEditors.SimpleButton).PerformClick()),
-            AdrJobs3Tests.StepOn(Of ObraBex.GridHelp)(Sub(h)
+            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) CType(LogistikJobsTests.M(w, "sbAdd"), DevExpress.XtraEditors.SimpleButton).PerformClick()),
+            AdrEditOfficeCalendarJobsTests.StepOn(Of ObraBex.GridHelp)(Sub(h)
                                                           Dim gv = CType(LogistikJobsTests.M(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
                                                           offered = gv.GetRowCellValue(0, "ID").ToString & "," & gv.GetRowCellValue(1, "ID").ToString
                                                           gv.FocusedRowHandle = 1
                                                           CType(LogistikJobsTests.M(h, "bOK"), Windows.Forms.Button).PerformClick()
                                                       End Sub),
-            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
+            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager_Buchung)(Sub(w)
                                                                        LogistikJobsTests.Click(w, "bbiNeu")
                                                                        Typed(LogistikJobsTests.M(w, "uchQualitat"), "Fichte")
                                                                        Typed(LogistikJobsTests.M(w, "ucnMenge1"), "4")
                                                                        LogistikJobsTests.Click(w, "bbiSpeichern")
                                                                        w.Close()
                                                                    End Sub),
-            AdrJobs3Tests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) w.Close()))
+            AdrEditOfficeCalendarJobsTests.StepOn(Of Global.ObneZo.F_Lager_Kopf)(Sub(w) w.Close()))
         Assert.Equal("0,1", offered)
         Dim t = DorlaVex.C_Data.Table("SELECT Z.ID_T_LAGER, Z.MENGE_ZUGANG, A.ID_T_LAGER LAGER_VON FROM LAGERBUCHUNG_VON_ZU" &
                                       " INNER JOIN LAGERBUCHUNG Z ON Z.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_ZU INNER JOIN LAGERBUCHUNG A ON A.ID = LAGERBUCHUNG_VON_ZU.ID_LAGERBUCHUNG_VON")

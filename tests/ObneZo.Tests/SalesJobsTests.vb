@@ -63,8 +63,8 @@ Public Class SalesJobsTests
 
     ''' <summary>Next; in the goods dialog one line typed (500 net at 10 %), saved, Weiter; the article columns kept as offered.</summary>
     Private Shared Sub Goods(w As Global.ObneZo.F_VermWizzard, pFailures As List(Of Exception))
-        Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), pFailures),
-              tg = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+        Using tc = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), pFailures),
+              tg = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
                   Sub(g)
                       LogistikJobsTests.M(g, "bciWarenkatalog").Checked = False
                       LogistikJobsTests.Click(g, "bbiNeu")
@@ -83,7 +83,7 @@ Public Class SalesJobsTests
     ''' <summary>The invoice node's Neu; pSteps on the wizard once shown. What fails is thrown with the messages shown.</summary>
     ''' <summary>The list selection (F_IZ_Ribb), once shown: its first list's entries all added, then Weiter; its ribbon drew both insert buttons.</summary>
     Private Shared Function AllOfTheListsFirstNode(pFailures As List(Of Exception)) As Timer
-        Return LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+        Return LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
             Sub(z)
                 Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
                 tl.FocusedNode = tl.Nodes(0).Nodes(0)
@@ -99,7 +99,7 @@ Public Class SalesJobsTests
         ' A step that fails asks whether to give the invoice up: Yes, the wizard closes.
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
         Try
-            Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_VermWizzard)(Sub(w) pSteps(w, failures), failures)
+            Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_VermWizzard)(Sub(w) pSteps(w, failures), failures)
                 Global.ObneZo.C_Main_TreeView.tsb_Neu(Nothing, "RECHFA_KUNDE", 0)
             End Using
         Finally
@@ -134,7 +134,7 @@ Public Class SalesJobsTests
         Stamm()
         ' The down payment's tile, Next: the customer found in the address search; the header's page, its goods and
         ' columns; the wizard finishes.
-        Using ta = HabJobs2Tests.AddressChosen("Muster")
+        Using ta = HabPileNoticeJobsTests.AddressChosen("Muster")
             InWizard(Sub(w, f)
                          TileNext(w, 4)
                          HeaderAndGoods(w, f)
@@ -149,7 +149,7 @@ Public Class SalesJobsTests
         Kunde()
         Stamm()
         ' The articles' tile, then the goods' tile, the customer found in the address search; the header, goods, columns.
-        Using ta = HabJobs2Tests.AddressChosen("Muster")
+        Using ta = HabPileNoticeJobsTests.AddressChosen("Muster")
             InWizard(Sub(w, f)
                          TileNext(w, 2)
                          TileNext(w, 0)
@@ -175,7 +175,7 @@ Public Class SalesJobsTests
                          TileNext(w, 1)
                      End Using
                      Zahlart(w)
-                     Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
+                     Using tc = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
                          NextClick(w)
                      End Using
                  End Sub)
@@ -196,7 +196,7 @@ Public Class SalesJobsTests
         InWizard(Sub(w, f)
                      TileNext(w, 2)
                      TileNext(w, 2)
-                     Using tz = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
+                     Using tz = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_IZ_Ribb)(
                          Sub(z)
                              Dim tl = CType(LogistikJobsTests.M(z, "tlIZ"), DevExpress.XtraTreeList.TreeList)
                              tl.FocusedNode = tl.Nodes(0).Nodes(0)
@@ -212,7 +212,7 @@ Public Class SalesJobsTests
                          TileNext(w, 1)
                      End Using
                      Zahlart(w)
-                     Using tc = LogistikJobs2Tests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
+                     Using tc = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_ColumnSelect)(Sub(d) LogistikJobsTests.Click(d, "bbiSpeichern"), f)
                          NextClick(w)
                      End Using
                  End Sub)
@@ -254,7 +254,7 @@ Public Class SalesJobsTests
             "INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART) VALUES (N'Hiebe', N'10|10;56;40|10;56;40|', N'VIEW_RECH_HDS_KUNDE', 1, 1)")
         InWizard(Sub(w, f)
                      TileNext(w, pTile)
-                     Using tk = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_KleinKunde_Auswahl)(
+                     Using tk = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_KleinKunde_Auswahl)(
                          Sub(d)
                              Dim k = LogistikJobsTests.M(d, "ucKK")
                              LogistikJobsTests.M(k, "uctPLZ").Value = "4020"

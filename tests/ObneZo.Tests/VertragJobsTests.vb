@@ -64,7 +64,7 @@ Public Class VertragJobsTests
 
     ''' <summary>Maximizes or restores a document of the contract with its header's button.</summary>
     Private Shared Sub Doc(d As Object, pMaximize As Boolean)
-        AdrJobs3Tests.ClickHeaderButton(If(pMaximize, d.Control.Parent, d.MaximizedControl.Parent))
+        AdrEditOfficeCalendarJobsTests.ClickHeaderButton(If(pMaximize, d.Control.Parent, d.MaximizedControl.Parent))
     End Sub
 
     <Fact>
@@ -190,10 +190,10 @@ Public Class VertragJobsTests
         Dim failures As New List(Of Exception), listed As String = ""
         InContract(
             Sub(f)
-                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
+                Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_Rech_Waren)(
                     Sub(w)
                         ' A contract's new line is picked from the goods catalogue (its only source).
-                        Using tk = LogistikJobs2Tests.OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(Sub(k) Click(k, "bbiAuswahl"), failures)
+                        Using tk = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_WarenKatalog_Suchen)(Sub(k) Click(k, "bbiAuswahl"), failures)
                             Click(w, "bbiNeu")
                         End Using
                         M(w, "ucnEinhpreisNetto").Value = "12"
@@ -304,7 +304,7 @@ Public Class VertragJobsTests
                 M(up, "uctHolzart").Value = "FI"
                 Click(up, "bbiSpeichern")
                 M(up, "gvPreis").SelectRow(0)
-                Using tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
+                Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_Vertrag_SerienAnderung)(
                     Sub(w)
                         pChoose(w)
                         Click(w, "bbiSerienAnderung")
@@ -383,7 +383,7 @@ Public Class VertragJobsTests
         ' The only window: it opens modal, and pSteps runs once it is shown.
         Dim f As CalneRio.F_Waldpflegevertrag = Nothing
         Dim failures As New List(Of Exception)
-        Dim t = LogistikJobs2Tests.OnDialog(Of CalneRio.F_Waldpflegevertrag)(Sub(d)
+        Dim t = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_Waldpflegevertrag)(Sub(d)
                                                                                   f = d
                                                                                   pSteps(d)
                                                                               End Sub, failures)
@@ -402,7 +402,7 @@ Public Class VertragJobsTests
         Dim failures As New List(Of Exception)
         Page(f, pPage)
         M(f, pTabs).SelectedTabPage = M(f, pList)
-        Using tm = LogistikJobs2Tests.OnDialog(Of T)(Sub(d) Click(d, "bbiAuswahl"), failures)
+        Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of T)(Sub(d) Click(d, "bbiAuswahl"), failures)
             Click(f, "bbiAddData")
         End Using
         If failures.Count > 0 Then Throw failures(0)
@@ -476,7 +476,7 @@ Public Class VertragJobsTests
         Dim failures As New List(Of Exception)
         Page(f, "xtpWpvPlanung")
         M(f, "xtcPlanungTables").SelectedTabPage = M(f, pList)
-        Using tm = LogistikJobs2Tests.OnDialog(Of T)(Sub(d)
+        Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of T)(Sub(d)
                                                          For Each fld In pFields.Select(Function(x) x.Split("|"c))
                                                              If fld(1) <> "" Then M(d, fld(0)).ValueID = fld(1)
                                                              M(d, fld(0)).Value = fld(2)
@@ -565,7 +565,7 @@ Public Class VertragJobsTests
         ' The ribbon's copy of the focused contract asks for the year: the user takes 2029.
         Dim failure As New List(Of Exception)
         Using main As New DevExpress.XtraBars.Ribbon.RibbonForm()
-            Using LogistikJobs2Tests.OnDialog(Of ObraBex.GridHelp)(Sub(g)
+            Using LogistikAssistantDeleteJobsTests.OnDialog(Of ObraBex.GridHelp)(Sub(g)
                                                                       Dim gv = CType(M(g, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView)
                                                                       gv.FocusedRowHandle = Enumerable.Range(0, gv.DataRowCount).First(Function(i) gv.GetDataRow(i)("NUMMER").ToString = "2029")
                                                                       M(g, "bOK").PerformClick()

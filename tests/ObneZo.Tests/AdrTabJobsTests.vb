@@ -5,7 +5,7 @@ Imports Xunit
 ''' Address tabs as the main window's tab items open them (C_Adr.RunAdrFormTab), behind the licence check as
 ''' the main window is opened, on a fresh stand-in database.
 ''' </summary>
-Public Class AdrJobs4Tests
+Public Class AdrTabJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -18,15 +18,15 @@ Public Class AdrJobs4Tests
     Private Function InTab(ByVal pTab As String, ByVal pStep As Action(Of Control)) As String
         Dim shown As String = ""
         Dim failures = InMainWindow(Function(m)
-                                        AdrJobs3Tests.WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, 1, False, pTab),
-                                                                AdrJobs3Tests.StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
+                                        AdrEditOfficeCalendarJobsTests.WithSteps(Sub() CalneRio.C_Adr.RunAdrFormTab(m, 1, False, pTab),
+                                                                AdrEditOfficeCalendarJobsTests.StepOn(Of DevExpress.XtraEditors.XtraForm)(Sub(w)
                                                                                                                               Messages()
                                                                                                                               Try
                                                                                                                                   pStep(w.Controls(0))
                                                                                                                               Finally
                                                                                                                                   shown = Messages()
                                                                                                                                   Dim hasCancel = w.Controls(0).GetType().GetProperty("bbiAbbrechen", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
-                                                                                                                                  If hasCancel AndAlso AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(w.Controls(0), "bbiAbbrechen")
+                                                                                                                                  If hasCancel AndAlso AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(w.Controls(0), "bbiAbbrechen").Enabled Then AdrEditOfficeCalendarJobsTests.Click(w.Controls(0), "bbiAbbrechen")
                                                                                                                                   w.Close()
                                                                                                                               End Try
                                                                                                                           End Sub))
@@ -37,7 +37,7 @@ Public Class AdrJobs4Tests
     End Function
 
     Private Shared Sub Value(o As Object, n As String, v As String)
-        AdrJobs3Tests.Field(Of Object)(o, n).Value = v
+        AdrEditOfficeCalendarJobsTests.Field(Of Object)(o, n).Value = v
     End Sub
 
     ''' <summary>A new storage place with latitude pLat saved on the storage places tab; what the grid lists after the
@@ -45,20 +45,20 @@ Public Class AdrJobs4Tests
     Private Function StoragePlaceSaved(ByVal pLat As String, ByVal pDelete As Boolean, ByRef pShown As String) As String
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabLager, Sub(uc)
-                                                    AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                    AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                     Value(uc, "uctLagerName", "Waldlager Nord")
                                                     Value(uc, "uctLagerOrt", "Forstdorf")
                                                     Value(uc, "uchLagerNationen", "D")
                                                     Value(uc, "uctLagerGeoPositionLat", pLat)
                                                     Value(uc, "uctLagerGeoPositionLng", "11.5")
-                                                    AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                    Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
+                                                    AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                    Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
                                                     listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "LAGERNAME").ToString & ";" & gv.GetRowCellValue(r, "ORT").ToString & ";" & gv.GetRowCellValue(r, "T_NATIONEN_KURZ").ToString & String.Format(Globalization.CultureInfo.InvariantCulture, ";{0}", gv.GetRowCellValue(r, "LATITUDE"))))
                                                     If Not pDelete Then
-                                                        If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(uc, "bbiAbbrechen").Enabled Then AdrJobs3Tests.Click(uc, "bbiAbbrechen")
+                                                        If AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(uc, "bbiAbbrechen").Enabled Then AdrEditOfficeCalendarJobsTests.Click(uc, "bbiAbbrechen")
                                                         Exit Sub
                                                     End If
-                                                    AdrJobs3Tests.Click(uc, "bbiLoschen")
+                                                    AdrEditOfficeCalendarJobsTests.Click(uc, "bbiLoschen")
                                                     listed &= "/" & gv.RowCount
                                                 End Sub)
         Return listed
@@ -84,10 +84,10 @@ Public Class AdrJobs4Tests
     Private Function MailRecipientSaved(ByVal pMail As String, ByRef pShown As String) As String
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabFHPmail, Sub(uc)
-                                                      AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                      AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                       Value(uc, "uctTechEmail", pMail)
-                                                      AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
+                                                      AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                      Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvLager")
                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "TECH_EMAIL").ToString))
                                                   End Sub)
         Return listed
@@ -112,12 +112,12 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ZERT_ART (KURZ, LANG, UNZULASSIG) VALUES (N'PEFC', N'PEFC-zertifiziert', 0)")
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabZert, Sub(uc)
-                                                   AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                   AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                    Value(uc, "uchZertArt", pKind)
                                                    Value(uc, "uctZertNr", "Z-4711")
-                                                   AdrJobs3Tests.Field(Of Object)(uc, "ucdZertDatumVon").Value = Now.Date
-                                                   AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                   Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvZert")
+                                                   AdrEditOfficeCalendarJobsTests.Field(Of Object)(uc, "ucdZertDatumVon").Value = Now.Date
+                                                   AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                   Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvZert")
                                                    listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "T_ZERT_ARTKURZ").ToString & ";" & gv.GetRowCellValue(r, "NUMMER").ToString))
                                                End Sub)
         Return listed
@@ -141,12 +141,12 @@ Public Class AdrJobs4Tests
     Private Function FeeSaved(ByVal pName As String, ByRef pShown As String) As String
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabGebuhren, Sub(uc)
-                                                       AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                       AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                        Value(uc, "uctGebuhrBezeich", pName)
                                                        Value(uc, "uctGebuhrKennzeich", "VG")
                                                        Value(uc, "ucnGebuhrWert", "12")
-                                                       AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGebuhren")
+                                                       AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                       Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGebuhren")
                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString & ";" & CDec(gv.GetRowCellValue(r, "WERT")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))
                                                    End Sub)
         Return listed
@@ -173,12 +173,12 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabQuasator, Sub(uc)
-                                                       AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                       AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                        Value(uc, "uchWOACLOrg", "ZENTRALE")
                                                        Value(uc, "uctWO1", pWO1)
                                                        Value(uc, "uctLang", "Buchenhang")
-                                                       AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvQuasator")
+                                                       AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                       Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvQuasator")
                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "WO1").ToString & ";" & gv.GetRowCellValue(r, "LANG").ToString & ";" & gv.GetRowCellValue(r, "ACL_KURZ").ToString))
                                                    End Sub)
         Return listed
@@ -204,11 +204,11 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
         Dim listed As String = ""
         pShown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
-                                                        AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                        AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                         Value(uc, "uchGemarkung", "WAU")
                                                         Value(uc, "ucnGemarkungAnteil", pShare)
-                                                        AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                        Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGemarkung")
+                                                        AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                        Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvGemarkung")
                                                         listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "GEMARKUNG").ToString & ";" & gv.GetRowCellDisplayText(r, "ANTEIL_PERCENT") & ";" & gv.GetRowCellDisplayText(r, "ANTEIL_REST")))
                                                     End Sub)
         Return listed
@@ -234,9 +234,9 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_GEMARKUNG (GEM_KURZ, GEM_LANG, GEMARKUNG) VALUES (N'WAU', N'Waldau', N'Waldau')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_ADR_WB, ID_T_GEMARKUNG, ANTEIL) VALUES (2, 1, 30), (1, 1, 40)") ' another owner's share first
         Dim shown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
-                                                           AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                                                           AdrEditOfficeCalendarJobsTests.Click(uc, "bbiBearbeiten")
                                                            Value(uc, "ucnGemarkungAnteil", "50")
-                                                           AdrJobs3Tests.Click(uc, "bbiSpeichern")
+                                                           AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
                                                        End Sub)
         Assert.True(shown = "", shown)
         Assert.Equal("2;30|1;50", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_ADR_WB, ANTEIL FROM ADR_GEMARKUNGEN ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ";" & CInt(r(1)))))
@@ -249,8 +249,8 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_GEMARKUNGEN (ID_ADR_WB, ID_T_GEMARKUNG, ANTEIL) VALUES (1, 1, 40)")
         Dim preview As String = "", failure As New List(Of Exception)
         Dim shown = InTab(CalneRio.C_Adr.TabGemarkung, Sub(uc)
-                                                           Using tm = LogistikJobs2Tests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(Sub(d) preview = AdrJobs3Tests.Field(Of TextBox)(d, "Box").Text, failure)
-                                                               AdrJobs3Tests.Click(uc, "bbiPrintPreview")
+                                                           Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(Sub(d) preview = AdrEditOfficeCalendarJobsTests.Field(Of TextBox)(d, "Box").Text, failure)
+                                                               AdrEditOfficeCalendarJobsTests.Click(uc, "bbiPrintPreview")
                                                            End Using
                                                        End Sub)
         Assert.True(shown = "", shown)
@@ -265,11 +265,11 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_ARB_LOHN (ID_ADR, ID_USERS, DATUM) VALUES (1, 1, '2026-03-04 05:06:07')")
         Dim info As String = "", failure As New List(Of Exception)
         Dim shown = InTab(CalneRio.C_Adr.TabLohn, Sub(uc)
-                                                      Using tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_DetailInfo)(Sub(w)
-                                                                                                                          Dim dt = CType(AdrJobs3Tests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(w, "vgcDetail").DataSource, DataTable)
+                                                      Using tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_DetailInfo)(Sub(w)
+                                                                                                                          Dim dt = CType(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraVerticalGrid.VGridControl)(w, "vgcDetail").DataSource, DataTable)
                                                                                                                           info = String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.Caption & "=" & dt.Rows(0)(c).ToString))
                                                                                                                       End Sub, failure)
-                                                          AdrJobs3Tests.Click(uc, "bbiInfo")
+                                                          AdrEditOfficeCalendarJobsTests.Click(uc, "bbiInfo")
                                                       End Using
                                                   End Sub)
         Assert.True(shown = "", shown)
@@ -281,11 +281,11 @@ Public Class AdrJobs4Tests
     Public Sub EudrTab_AccessSavedAndShownAgain()
         Dim shownAgain As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
-                                                      AdrJobs3Tests.Click(uc, "bbiBearbeiten")
+                                                      AdrEditOfficeCalendarJobsTests.Click(uc, "bbiBearbeiten")
                                                       Value(uc, "uctBenutzer", "forst-anna")
                                                       Value(uc, "uctPasswort", "Fichte#7")
-                                                      AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                      shownAgain = AdrJobs3Tests.Field(Of Object)(uc, "uctBenutzer").Value & ";" & AdrJobs3Tests.Field(Of Object)(uc, "uctPasswort").Value
+                                                      AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                      shownAgain = AdrEditOfficeCalendarJobsTests.Field(Of Object)(uc, "uctBenutzer").Value & ";" & AdrEditOfficeCalendarJobsTests.Field(Of Object)(uc, "uctPasswort").Value
                                                   End Sub)
         Assert.True(shown = "", shown)
         Assert.Equal("forst-anna;Fichte#7", shownAgain)
@@ -300,12 +300,12 @@ Public Class AdrJobs4Tests
         Dim listed As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
                                                       ' The statements to pick from; the one picked is linked and listed.
-                                                      AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(uc, "bbiEUDR_Add"),
-                                                                              AdrJobs3Tests.StepOn(Of CalneRio.F_GridHelp)(Sub(h)
+                                                      AdrEditOfficeCalendarJobsTests.WithSteps(Sub() AdrEditOfficeCalendarJobsTests.Click(uc, "bbiEUDR_Add"),
+                                                                              AdrEditOfficeCalendarJobsTests.StepOn(Of CalneRio.F_GridHelp)(Sub(h)
                                                                                                                                h.Controls.OfType(Of DataGridView).Single.Rows(0).Selected = True
                                                                                                                                h.DialogResult = DialogResult.OK
                                                                                                                            End Sub))
-                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrJobs3Tests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
+                                                      Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrEditOfficeCalendarJobsTests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString))
                                                   End Sub)
         Assert.True(shown = "", shown)
@@ -318,16 +318,16 @@ Public Class AdrJobs4Tests
         Dim listed As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabEUDR, Sub(uc)
                                                       ' Neu: the statement's editor, its role given by the address (no small primary operator).
-                                                      AdrJobs3Tests.WithSteps(Sub() AdrJobs3Tests.Click(uc, "bbiEUDR_New"),
-                                                                              AdrJobs3Tests.StepOn(Of CalneRio.F_EUDREdit)(Sub(f)
-                                                                                                                               AdrJobs3Tests.Click(f, "bbiBearbeiten")
-                                                                                                                               Value(AdrJobs3Tests.Field(Of Object)(f, "ucEudrKopf"), "uctName", "EUDR-2026-5")
-                                                                                                                               AdrJobs3Tests.Click(f, "bbiSpeichern")
+                                                      AdrEditOfficeCalendarJobsTests.WithSteps(Sub() AdrEditOfficeCalendarJobsTests.Click(uc, "bbiEUDR_New"),
+                                                                              AdrEditOfficeCalendarJobsTests.StepOn(Of CalneRio.F_EUDREdit)(Sub(f)
+                                                                                                                               AdrEditOfficeCalendarJobsTests.Click(f, "bbiBearbeiten")
+                                                                                                                               Value(AdrEditOfficeCalendarJobsTests.Field(Of Object)(f, "ucEudrKopf"), "uctName", "EUDR-2026-5")
+                                                                                                                               AdrEditOfficeCalendarJobsTests.Click(f, "bbiSpeichern")
                                                                                                                                ' A refused save is given up, as a user gives it up, so the editor closes.
-                                                                                                                               If AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSpeichern").Enabled Then AdrJobs3Tests.Click(f, "bbiAbbrechen")
-                                                                                                                               AdrJobs3Tests.Click(f, "bbiClose")
+                                                                                                                               If AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.BarButtonItem)(f, "bbiSpeichern").Enabled Then AdrEditOfficeCalendarJobsTests.Click(f, "bbiAbbrechen")
+                                                                                                                               AdrEditOfficeCalendarJobsTests.Click(f, "bbiClose")
                                                                                                                            End Sub))
-                                                      Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrJobs3Tests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
+                                                      Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(AdrEditOfficeCalendarJobsTests.Field(Of Object)(uc, "ucEudrData"), "gvEUDR")
                                                       listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "NAME").ToString & ";" & gv.GetRowCellValue(r, "T_OPERATOR_TYPE_KURZ").ToString))
                                                   End Sub)
         Assert.True(shown = "", shown)
@@ -341,11 +341,11 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)")
         Dim listed As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc)
-                                                            AdrJobs3Tests.Click(uc, "bbiNeu")
+                                                            AdrEditOfficeCalendarJobsTests.Click(uc, "bbiNeu")
                                                             Value(uc, "uctZuwendungsbescheid", "ZB-2026-7")
                                                             Value(uc, "ucnProzentFoerderung", "50")
-                                                            AdrJobs3Tests.Click(uc, "bbiSpeichern")
-                                                            Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvFoerderung")
+                                                            AdrEditOfficeCalendarJobsTests.Click(uc, "bbiSpeichern")
+                                                            Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvFoerderung")
                                                             listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "ZUWENDUNGSBESCHEID").ToString & ";" & CDec(gv.GetRowCellValue(r, "PROZENT_FOERDERUNG")).ToString("0", Globalization.CultureInfo.InvariantCulture)))
                                                         End Sub)
         Assert.True(shown = "", shown)
@@ -361,7 +361,7 @@ Public Class AdrJobs4Tests
         IO.File.WriteAllText(file, "Bescheid 7")
         Dim pick = PickFile(file)
         Try
-            Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc) AdrJobs3Tests.Click(uc, "bbiDocNeu"))
+            Dim shown = InTab(CalneRio.C_Adr.TabFoerderung, Sub(uc) AdrEditOfficeCalendarJobsTests.Click(uc, "bbiDocNeu"))
             Assert.Contains("IN-AD-03", shown)
         Finally
             pick.Dispose()
@@ -375,7 +375,7 @@ Public Class AdrJobs4Tests
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO RECH_KOPF_DOKUMENTE (ID_RECH_KOPF, RECH_DOKUMENT) VALUES (1, N'R-2026-5.pdf')")
         Dim listed As String = ""
         Dim shown = InTab(CalneRio.C_Adr.TabBeleg, Sub(uc)
-                                                       Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvBelege")
+                                                       Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(uc, "gvBelege")
                                                        listed = String.Join("|", Enumerable.Range(0, gv.RowCount).Select(Function(r) gv.GetRowCellValue(r, "DOC_NUMMER").ToString & ";" & gv.GetRowCellValue(r, "DOC_FILENAME").ToString & ";" & gv.GetRowCellValue(r, "MODULE").ToString))
                                                    End Sub)
         Assert.True(shown = "", shown)

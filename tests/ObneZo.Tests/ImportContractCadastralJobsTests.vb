@@ -9,7 +9,7 @@ Imports Xunit
 ''' with Einlesen, as the main window does; a cadastral query answered by the stand-in cadastral service (stubs/BEVService).
 ''' Behind the licence check.
 ''' </summary>
-Public Class ImportJobs3Tests
+Public Class ImportContractCadastralJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -60,7 +60,7 @@ Public Class ImportJobs3Tests
 
     <Fact>
     Public Sub IMPORTFHP_AListOfThatNameOnAnInvoice_IsAddedToOnYes()
-        ' A saw's FHP file (as ImportJobs2Tests' file: one delivery, two stems); its list imported once, its entry then on an invoice.
+        ' A saw's FHP file (as ImportCimFhpJobsTests' file: one delivery, two stems); its list imported once, its entry then on an invoice.
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'FI', N'Fichte')")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, FM, HOLZ, IMP_JALVEVIA_SAEGE) VALUES (N'fm', N'Festmeter', 1, 1, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ERFASSUNGSART (KURZ, LANG, TYP, UNZULASSIG, IMP_JALVEVIA_SAEGE) VALUES (N'W', N'Werk', N'EINZEL', 0, 1)")

@@ -6,7 +6,7 @@ Imports Xunit
 ''' Address jobs from the main window, behind the licence check as the main window is opened, on a fresh
 ''' stand-in database.
 ''' </summary>
-Public Class AdrJobs3Tests
+Public Class AdrEditOfficeCalendarJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

@@ -6,7 +6,7 @@ Imports Xunit
 ''' The timber input control, custom navigation, the catalogues and the nodes' reports, opened as
 ''' the main window opens them (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
-Public Class SettingsJobs2Tests
+Public Class SettingsNavigationCatalogueJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

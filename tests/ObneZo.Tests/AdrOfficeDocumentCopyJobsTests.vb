@@ -5,7 +5,7 @@ Imports Xunit
 ''' The user's office documents from the main window, behind the licence check as the main window is
 ''' opened, on a fresh stand-in database.
 ''' </summary>
-Public Class AdrJobs5Tests
+Public Class AdrOfficeDocumentCopyJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -20,7 +20,7 @@ Public Class AdrJobs5Tests
                                         Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_DokumenteOffice)().Single()
                                         Try
                                             Messages()
-                                            AdrJobs3Tests.Click(f, "bbiDocCopy")
+                                            AdrEditOfficeCalendarJobsTests.Click(f, "bbiDocCopy")
                                             shown = Messages()
                                         Finally
                                             f.Close()

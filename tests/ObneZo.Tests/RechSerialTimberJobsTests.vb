@@ -6,7 +6,7 @@ Imports Xunit
 ''' Serial invoices, timber positions and instalments, the serial print's refusals (028 F_Rech,
 ''' F_Rech_AutomAbrech), on rows the tests make, on a fresh stand-in database.
 ''' </summary>
-Public Class RechJobs2Tests
+Public Class RechSerialTimberJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath

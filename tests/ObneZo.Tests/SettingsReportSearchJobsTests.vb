@@ -7,7 +7,7 @@ Imports Xunit
 ''' A custom report template, the report converter, the internet settings, combined models, the full-text search, the preview row, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
-Public Class SettingsJobs3Tests
+Public Class SettingsReportSearchJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

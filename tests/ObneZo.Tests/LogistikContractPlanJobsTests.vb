@@ -5,7 +5,7 @@ Imports Xunit
 ''' Logistics: the transport assistant from a customer's contract and the transport planning, opened
 ''' as the main window opens them on rows the tests make, behind the licence check.
 ''' </summary>
-Public Class LogistikJobs3Tests
+Public Class LogistikContractPlanJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -17,7 +17,7 @@ Public Class LogistikJobs3Tests
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
                                         ImportJobsTests.FocusNode(f, "TRANS_AUF")
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of T)(pStep, failure)
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of T)(pStep, failure)
                                         LogistikJobsTests.Click(f, pItem)
                                         tm.Dispose()
                                         Return New List(Of String)
@@ -51,7 +51,7 @@ Public Class LogistikJobs3Tests
                 tl.FocusedNode = tl.Nodes(0).Nodes(0)
                 ' The quantity asked for: the line's open 40 fm.
                 Dim failure As New List(Of Exception)
-                Dim q = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_ImputMengeAnzahl)(Sub(d) d.DialogResult = DialogResult.OK, failure)
+                Dim q = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_ImputMengeAnzahl)(Sub(d) d.DialogResult = DialogResult.OK, failure)
                 LogistikJobsTests.Click(a, "bbiAddAll")
                 q.Dispose()
                 ' The customer is the user's to fill in, as for a wood owner's contract.
@@ -112,7 +112,7 @@ Public Class LogistikJobs3Tests
                 gv.SetRowCellValue(0, "ANZAHL_TA", 2)
                 LogistikJobsTests.Click(p, "bbiSpeichern")
                 Dim failure As New List(Of Exception)
-                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
+                Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
                     Sub(a)
                         Dim ta = CType(LogistikJobsTests.M(LogistikJobsTests.M(a, "ucTa"), "GridView"), DevExpress.XtraGrid.Views.Grid.GridView)
                         For i = 0 To ta.DataRowCount - 1

@@ -5,7 +5,7 @@ Imports Xunit
 ''' Logistics: the transport planning by works and a delivery confirmation's exchange mail, run as the
 ''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>
-Public Class LogistikJobs4Tests
+Public Class LogistikWorksPlanJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -66,7 +66,7 @@ Public Class LogistikJobs4Tests
                         LogistikJobsTests.Click(p, "bbiDisponiert")
                         Assert.Equal("", Messages())
                         ' The assistant makes the transport orders of the planned loads.
-                        Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
+                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_BRIRIVO_TA_PlanAssitant)(
                             Sub(a)
                                 LogistikJobsTests.Click(a, "bbiSpeichern")
                                 Assert.False(a.Visible)

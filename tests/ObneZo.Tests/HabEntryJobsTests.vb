@@ -2,12 +2,12 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports ObneZo.Tests.HabJobsTests
-Imports ObneZo.Tests.HabJobs2Tests
+Imports ObneZo.Tests.HabPileNoticeJobsTests
 
 ''' <summary>
 ''' Timber: the forwarder's print of the notices' serial change, the pile map's export and text, an entry's purchase certificate.
 ''' </summary>
-Public Class HabJobs3Tests
+Public Class HabEntryJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
@@ -349,7 +349,7 @@ Public Class HabJobs3Tests
         Dim inDialog As New List(Of Exception)
         Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
             Sub(f)
-                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_HAB_Preiskalkulation)(
+                Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_HAB_Preiskalkulation)(
                     Sub(d)
                         Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(d, "xtcMain")
                         xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(d, "xtpListe")

@@ -6,7 +6,7 @@ Imports Xunit
 ''' The timber entry's cursor order and follow-up fields, and the forest sites, opened as the main window opens them
 ''' (user 1 of organisation 1) on a fresh stand-in database.
 ''' </summary>
-Public Class SettingsJobs4Tests
+Public Class SettingsForestSiteJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -17,7 +17,7 @@ Public Class SettingsJobs4Tests
     ''' default model pName; Übernehmen before a model is chosen is refused. Returns the messages of that refusal.</summary>
     Private Function SaveFieldModel(ByVal pNode As String, ByVal pTags As String(), ByVal pName As String) As String
         Dim stage As String = "list", refused As String = ""
-        Dim failure = SettingsJobs3Tests.Answering(
+        Dim failure = SettingsReportSearchJobsTests.Answering(
             Sub(main) Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(main, pNode, False),
             Sub(d)
                 If TypeOf d Is Global.ObneZo.F_A_HAB_CursorsteuerungN OrElse TypeOf d Is Global.ObneZo.F_A_HAB_Folgefelder Then

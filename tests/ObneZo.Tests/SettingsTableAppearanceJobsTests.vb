@@ -5,7 +5,7 @@ Imports Xunit
 ''' Settings: tasks, appearance, skins, cost projects, special tables, districts and previews, opened as the main window opens them (user 1 of organisation 1) on a
 ''' fresh stand-in database.
 ''' </summary>
-Public Class SettingsJobs5Tests
+Public Class SettingsTableAppearanceJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -16,9 +16,9 @@ Public Class SettingsJobs5Tests
     Public Sub Task_WithoutATitle_IsRefused()
         Dim shown As String = ""
         Dim failure As New List(Of Exception)
-        Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AufgabeNGEdit)(
+        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_AufgabeNGEdit)(
             Sub(d)
-                Dim save = AdrJobs3Tests.Field(Of Control)(d, "btnSave")
+                Dim save = AdrEditOfficeCalendarJobsTests.Field(Of Control)(d, "btnSave")
                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(save, {EventArgs.Empty})
                 shown = Messages()
             End Sub, failure)
@@ -42,20 +42,20 @@ Public Class SettingsJobs5Tests
         Try
             Dim failures = InMainWindow(Function(f)
                                             ImportJobsTests.FocusNode(f, "ADR")
-                                            Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_AppAussehen)(
+                                            Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_AppAussehen)(
                                                 Sub(d)
-                                                    AdrJobs3Tests.Click(d, "bbiBearbeiten")
-                                                    AdrJobs3Tests.Field(Of Object)(AdrJobs3Tests.Field(Of Object)(d, "ucAppAussehen"), "uccGridCustomFindpanel").ValueChecked = True
-                                                    AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiBearbeiten")
+                                                    AdrEditOfficeCalendarJobsTests.Field(Of Object)(AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, "ucAppAussehen"), "uccGridCustomFindpanel").ValueChecked = True
+                                                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                                 End Sub, failure)
                                             Messages()
                                             Try
-                                                AdrJobs3Tests.Click(f, "bbiAppAussehen")
+                                                AdrEditOfficeCalendarJobsTests.Click(f, "bbiAppAussehen")
                                             Finally
                                                 tm.Dispose()
                                             End Try
                                             shown = Messages()
-                                            filterShown = AdrJobs3Tests.Field(Of Control)(f, "gcGridFilter").Visible
+                                            filterShown = AdrEditOfficeCalendarJobsTests.Field(Of Control)(f, "gcGridFilter").Visible
                                             Return New List(Of String)
                                         End Function)
             Assert.Empty(failures)
@@ -75,19 +75,19 @@ Public Class SettingsJobs5Tests
         Dim refused As String = ""
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_KLR_PROJEKT)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_T_KLR_PROJEKT)(
                                             Sub(d)
-                                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
-                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                                 m("uctTabelleKurz").Value = "WEG"
                                                 m("uctTabelleLang").Value = "Wegebau"
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
-                                                AdrJobs3Tests.Click(d, "bbiNeu")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                                 m("uctTabelleKurz").Value = "WEG"
                                                 m("uctTabelleLang").Value = "Wegebau Nord"
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                                 refused = Messages()
-                                                AdrJobs3Tests.Click(d, "bbiAbbrechen")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiAbbrechen")
                                             End Sub, failure)
                                         Try
                                             Global.ObneZo.C_Main_TreeView.tvNode_DoubleClick(f, "T_KLR_PROJEKT", False)
@@ -106,18 +106,18 @@ Public Class SettingsJobs5Tests
     Public Sub OrganisationUnit_ANewCentralUnitSavedFromTheTablesNode()
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_ACL)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_T_ACL)(
                                             Sub(d)
-                                                Using tn = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_ACL_NEW)(
+                                                Using tn = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_T_ACL_NEW)(
                                                     Sub(n)
                                                         n.Controls.Find("txtACL", True)(0).Text = "0200"
                                                         n.Controls.Find("txtKurz", True)(0).Text = "NORD"
                                                         n.Controls.Find("txtLang", True)(0).Text = "Nord"
                                                         CType(n.Controls.Find("btnOK", True)(0), Button).PerformClick()
                                                     End Sub, failure)
-                                                    AdrJobs3Tests.Click(d, "bbiNeuZentrale")
+                                                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeuZentrale")
                                                 End Using
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                             End Sub, failure)
                                         Try
                                             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "TABELLE", 43, False) ' the organisation units' row of the tables node
@@ -139,7 +139,7 @@ Public Class SettingsJobs5Tests
         Try
             Dim failures = InMainWindow(Function(f)
                                             ' The appearance group's menu (its caption button) lists the skins; the user picks WXI.
-                                            Dim menu = AdrJobs3Tests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmAppearance")
+                                            Dim menu = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.PopupMenu)(f, "pmAppearance")
                                             Messages()
                                             menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Single(Function(l) l.Item.Caption = "WXI").Item.PerformClick()
                                             shown = Messages()
@@ -160,17 +160,17 @@ Public Class SettingsJobs5Tests
         Dim refused As String = ""
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
                                             Sub(d)
-                                                AdrJobs3Tests.Click(d, "bbiBearbeiten")
-                                                Dim dt = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHAHSME").DataSource, DataTable)
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiBearbeiten")
+                                                Dim dt = DirectCast(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcHAHSME").DataSource, DataTable)
                                                 Dim row = dt.NewRow()
                                                 row("HA") = "FI" : row("HS") = "L" : row("ID_T_HOLZART") = 2
                                                 dt.Rows.Add(row)
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern") ' the stored combination twice: refused
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern") ' the stored combination twice: refused
                                                 refused = Messages()
                                                 row("HA") = "KI"
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                             End Sub, failure)
                                         Try
                                             Dim id As Integer = 15 ' the special tables' list row of the import codes, as Bearbeiten opens it
@@ -191,20 +191,20 @@ Public Class SettingsJobs5Tests
         Dim refused As String = ""
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_TSP_JALVEVIA_HA_HS_ME)(
                                             Sub(d)
-                                                AdrJobs3Tests.Field(Of DevExpress.XtraTab.XtraTabControl)(d, "xtcJALVEVIA").SelectedTabPage = AdrJobs3Tests.Field(Of DevExpress.XtraTab.XtraTabPage)(d, "xtpTM")
-                                                AdrJobs3Tests.Click(d, "bbiBearbeiten")
-                                                Dim dt = DirectCast(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcTransportmittel").DataSource, DataTable)
+                                                AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraTab.XtraTabControl)(d, "xtcJALVEVIA").SelectedTabPage = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraTab.XtraTabPage)(d, "xtpTM")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiBearbeiten")
+                                                Dim dt = DirectCast(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(d, "gcTransportmittel").DataSource, DataTable)
                                                 For Each id In {1, 2}
                                                     Dim row = dt.NewRow()
                                                     row("TRANSPORTMITTEL") = "LKW" : row("ID_T_TRANSPORTMITTEL") = id
                                                     dt.Rows.Add(row)
                                                 Next
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern") ' the same name twice, none stored yet: refused
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern") ' the same name twice, none stored yet: refused
                                                 refused = Messages()
                                                 dt.Rows(1)("TRANSPORTMITTEL") = "Zug"
-                                                AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                             End Sub, failure)
                                         Try
                                             Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(f, "SP_TABELLE", 15, False) ' the import codes' row, as in the case above
@@ -225,21 +225,21 @@ Public Class SettingsJobs5Tests
         Dim refused As String = ""
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
                                             Sub(d)
-                                                Dim m = Function(n As String) AdrJobs3Tests.Field(Of Object)(d, n)
+                                                Dim m = Function(n As String) AdrEditOfficeCalendarJobsTests.Field(Of Object)(d, n)
                                                 Try
                                                     For Each i In {1, 2} ' the second time the same district again
-                                                        AdrJobs3Tests.Click(d, "bbiNeu")
+                                                        AdrEditOfficeCalendarJobsTests.Click(d, "bbiNeu")
                                                         m("uctGemarkung").Value = "Hohenau"
                                                         m("uctGemeinde").Value = "Hohenau"
                                                         m("uctGemarkungKnzhl").Value = "06105"
                                                         m("uctFlurstuck").Value = "12/1"
-                                                        AdrJobs3Tests.Click(d, "bbiSpeichern")
+                                                        AdrEditOfficeCalendarJobsTests.Click(d, "bbiSpeichern")
                                                     Next
                                                     refused = Messages()
                                                 Finally
-                                                    AdrJobs3Tests.Click(d, "bbiAbbrechen") ' else closing asks to save, is answered Yes and stays open
+                                                    AdrEditOfficeCalendarJobsTests.Click(d, "bbiAbbrechen") ' else closing asks to save, is answered Yes and stays open
                                                 End Try
                                             End Sub, failure)
                                         Try
@@ -265,9 +265,9 @@ Public Class SettingsJobs5Tests
         Dim failure As New List(Of Exception)
         Dim pick = PickFile(file)
         Dim failures = InMainWindow(Function(f)
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_A_T_GEMARKUNG)(
                                             Sub(d)
-                                                AdrJobs3Tests.Click(d, "bbiKMLFlaeche")
+                                                AdrEditOfficeCalendarJobsTests.Click(d, "bbiKMLFlaeche")
                                                 shown = Messages()
                                             End Sub, failure)
                                         Try
@@ -291,11 +291,11 @@ Public Class SettingsJobs5Tests
         Dim shown As String = "", said As String = ""
         Dim failures = InMainWindow(Function(f)
                                         ImportJobsTests.FocusNode(f, "ADR")
-                                        Dim gv = AdrJobs3Tests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
+                                        Dim gv = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "gvMain")
                                         gv.FocusedRowHandle = gv.LocateByValue("KURZBEZEICHNUNG", "Forstgut Ebner")
                                         Messages()
-                                        AdrJobs3Tests.Field(Of DevExpress.XtraBars.BarCheckItem)(f, "bciHtmlPreview").Checked = True
-                                        shown = AdrJobs3Tests.Field(Of DevExpress.XtraEditors.HtmlContentControl)(AdrJobs3Tests.Field(Of Object)(f, "ucDataPreview"), "cHTML").HtmlTemplate.Template
+                                        AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraBars.BarCheckItem)(f, "bciHtmlPreview").Checked = True
+                                        shown = AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraEditors.HtmlContentControl)(AdrEditOfficeCalendarJobsTests.Field(Of Object)(f, "ucDataPreview"), "cHTML").HtmlTemplate.Template
                                         said = Messages()
                                         Return New List(Of String)
                                     End Function)
@@ -313,10 +313,10 @@ Public Class SettingsJobs5Tests
         Dim failure As New List(Of Exception)
         Dim failures = InMainWindow(Function(f)
                                         ImportJobsTests.FocusNode(f, "ADR")
-                                        Dim tm = LogistikJobs2Tests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(
-                                            Sub(d) shown = AdrJobs3Tests.Field(Of TextBox)(d, "Box").Text, failure)
+                                        Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of DevExpress.XtraPrinting.Preview.PrintPreviewRibbonForm)(
+                                            Sub(d) shown = AdrEditOfficeCalendarJobsTests.Field(Of TextBox)(d, "Box").Text, failure)
                                         Try
-                                            AdrJobs3Tests.Click(f, "bbiPrintPreview")
+                                            AdrEditOfficeCalendarJobsTests.Click(f, "bbiPrintPreview")
                                         Finally
                                             tm.Dispose()
                                         End Try

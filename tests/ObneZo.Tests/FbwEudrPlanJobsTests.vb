@@ -7,7 +7,7 @@ Imports Xunit
 ''' Forest planning: the EUDR statement form and the measures' other pages, opened as the main window
 ''' opens them, on rows the tests make, on a fresh stand-in database.
 ''' </summary>
-Public Class FbwJobs2Tests
+Public Class FbwEudrPlanJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath

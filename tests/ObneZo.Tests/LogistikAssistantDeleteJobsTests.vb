@@ -5,7 +5,7 @@ Imports Xunit
 ''' Logistics: the transport assistant and planning, deleting transport orders, delivery notes, acceptance slips,
 ''' wood-ready notices and delivery confirmations, opened as the main window opens them on rows the tests make, behind the licence check.
 ''' </summary>
-Public Class LogistikJobs2Tests
+Public Class LogistikAssistantDeleteJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
@@ -166,7 +166,7 @@ Public Class LogistikJobs2Tests
         InNode("BER_MEL", Sub(f)
                               For Each n In {"BER_MEL", "ANLIEFERBESTAETIGUNG"}
                                   ImportJobsTests.FocusNode(f, n)
-                                  ClickRow(AdrJobs3Tests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
+                                  ClickRow(AdrEditOfficeCalendarJobsTests.Field(Of DevExpress.XtraGrid.GridControl)(f, "gcLV"), 0)
                                   LogistikJobsTests.Click(f, "bbiLoschen")
                               Next
                               shown = Messages()

@@ -6,7 +6,7 @@ Imports Xunit
 ''' The imports: a file the test writes into the import folder is listed on its node of the main window,
 ''' selected and read in with Einlesen; the records made from it are listed on their node. Behind the licence check.
 ''' </summary>
-Public Class ImportJobs2Tests
+Public Class ImportCimFhpJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

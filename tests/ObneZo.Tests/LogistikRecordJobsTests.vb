@@ -6,7 +6,7 @@ Imports Xunit
 ''' confirmations, the notices' serial change of their header data, the copy of timber entries into another list; run as the
 ''' main window runs them on rows the tests make, behind the licence check.
 ''' </summary>
-Public Class LogistikJobs5Tests
+Public Class LogistikRecordJobsTests
     Inherits MainWindowTest
 
     ''' <summary>The forms' map names the entry assembly: ZenroRaTests gives the runner's domain one.</summary>
@@ -51,10 +51,10 @@ Public Class LogistikJobs5Tests
         Finally
             tm.Dispose()
         End Try
-        Assert.Equal({"TA-001|25", "TA-002|25"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
-        Assert.Equal({"LS-001|18", "LS-002|18"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
-        Assert.Equal({"1|18", "2|18"}, LogistikJobs4Tests.Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
-        Assert.Equal({"DC-001|40", "DC-002|40"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+        Assert.Equal({"TA-001|25", "TA-002|25"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, MENGE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"LS-001|18", "LS-002|18"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, MENGE FROM LIEFERSCHEIN ORDER BY ID"))
+        Assert.Equal({"1|18", "2|18"}, LogistikWorksPlanJobsTests.Rows("SELECT ID_LIEFERSCHEIN, MENGE FROM LIEFERSCHEIN_DETAIL ORDER BY ID"))
+        Assert.Equal({"DC-001|40", "DC-002|40"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, MENGE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -109,7 +109,7 @@ Public Class LogistikJobs5Tests
             tk.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the serial change; messages: " & Messages(), failure)
-        Assert.Equal({"K-1|1", "K-2|1"}, LogistikJobs4Tests.Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
+        Assert.Equal({"K-1|1", "K-2|1"}, LogistikWorksPlanJobsTests.Rows("SELECT KAUFNUMMER, ID_T_LIEFERART FROM BM_KOPF ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -123,7 +123,7 @@ Public Class LogistikJobs5Tests
                 Return New List(Of String)
             End Function)
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
-        Assert.Equal({"1|2"}, LogistikJobs4Tests.Rows("SELECT COUNT(DISTINCT GUID_LADUNG), COUNT(GUID_LADUNG) FROM LIEFERSCHEIN"))
+        Assert.Equal({"1|2"}, LogistikWorksPlanJobsTests.Rows("SELECT COUNT(DISTINCT GUID_LADUNG), COUNT(GUID_LADUNG) FROM LIEFERSCHEIN"))
     End Sub
 
     <Fact>
@@ -173,7 +173,7 @@ Public Class LogistikJobs5Tests
             t.Dispose()
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the copy; messages: " & Messages(), failure)
-        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, LogistikJobs4Tests.Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
+        Assert.Equal({"1|P-1|13", "1|P-1|8", "2|P-1|13", "2|P-1|8"}, LogistikWorksPlanJobsTests.Rows("SELECT HAB.ID_HAB_KOPF, POLTER.NUMMER, HAB.MENGE FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID_HAB_KOPF, HAB.ID"))
     End Sub
 
     <Fact>
@@ -258,7 +258,7 @@ Public Class LogistikJobs5Tests
             Next
         End Try
         Assert.True(opened)
-        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
+        Assert.Equal({"Vorlage Nord|25|True|1", "TA-001|25|False|1"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE, ID_ADR_KUNDE FROM TRANSPORTAUFTRAG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -315,7 +315,7 @@ Public Class LogistikJobs5Tests
         End Try
         If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
         Assert.Contains("FE-VE-01", shown)
-        Assert.Equal({"W-1|1|1", "W-2|1|1"}, LogistikJobs4Tests.Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
+        Assert.Equal({"W-1|1|1", "W-2|1|1"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, ID_ADR, ID_T_FWJ FROM WPV_KOPF ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -373,15 +373,15 @@ Public Class LogistikJobs5Tests
         Dim shown = HdsOnList1("bbiHDSMove")
         Assert.Contains("SI-HE-29", shown)
         Assert.Contains("SI-HE-32", shown)
-        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, LogistikJobs4Tests.Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
-        Assert.Equal({"1|2|P-1", "2|2|P-1"}, LogistikJobs4Tests.Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
-        Assert.Equal({"2"}, LogistikJobs4Tests.Rows("SELECT ID_HAB_KOPF FROM POLTER"))
+        Assert.Equal({"1|Hieb 1", "2|Hieb 1"}, LogistikWorksPlanJobsTests.Rows("SELECT ID, NAME FROM HAB_KOPF ORDER BY ID"))
+        Assert.Equal({"1|2|P-1", "2|2|P-1"}, LogistikWorksPlanJobsTests.Rows("SELECT HAB.ID, HAB.ID_HAB_KOPF, POLTER.NUMMER FROM HAB INNER JOIN POLTER ON POLTER.ID = HAB.ID_POLTER AND POLTER.ID_HAB_KOPF = HAB.ID_HAB_KOPF ORDER BY HAB.ID"))
+        Assert.Equal({"2"}, LogistikWorksPlanJobsTests.Rows("SELECT ID_HAB_KOPF FROM POLTER"))
     End Sub
 
     <Fact>
     Public Sub TimberEntries_OfTheSelectedList_Deleted()
         Assert.Contains("SI-GL-02", HdsOnList1("bbiHDSDel"))
-        Assert.Empty(LogistikJobs4Tests.Rows("SELECT ID FROM HAB"))
+        Assert.Empty(LogistikWorksPlanJobsTests.Rows("SELECT ID FROM HAB"))
     End Sub
 
     <Fact>
@@ -399,7 +399,7 @@ Public Class LogistikJobs5Tests
         Dim shown = Messages()
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & shown)
         Assert.Contains("IN-G1-04", shown)
-        Assert.Equal({"1|1|", "2|0|1"}, LogistikJobs4Tests.Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
+        Assert.Equal({"1|1|", "2|0|1"}, LogistikWorksPlanJobsTests.Rows("SELECT ID, DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE FROM ANLIEFERBESTAETIGUNG ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -412,7 +412,7 @@ Public Class LogistikJobs5Tests
         ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_TA)("TRANS_AUF")
         ReleaseAndCloseInForm(Of Global.ObneZo.F_BRIRIVO_LSCH)("LIEFERSCHEIN")
         For Each tb In {"TRANSPORTAUFTRAG", "LIEFERSCHEIN"}
-            Assert.Equal({"0|1|0|1"}, LogistikJobs4Tests.Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
+            Assert.Equal({"0|1|0|1"}, LogistikWorksPlanJobsTests.Rows("SELECT DATUM_FREIGABE IS NULL, ID_USERS_FREIGABE, DATUM_ABGESCHLOSSEN IS NULL, ID_USERS_ABGESCHLOSSEN FROM " & tb))
         Next
     End Sub
 
@@ -495,7 +495,7 @@ Public Class LogistikJobs5Tests
             Next
         End Try
         Assert.Equal({"AN-001", "AN-002"}, given)
-        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, LogistikJobs4Tests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
+        Assert.Equal({"Vorlage Süd|25|True", "AN-001|10|False", "AN-002|25|False"}, LogistikWorksPlanJobsTests.Rows("SELECT NUMMER, MENGE, IST_VORLAGE FROM ANNAHMESCHEIN ORDER BY ID"))
     End Sub
 
     <Fact>

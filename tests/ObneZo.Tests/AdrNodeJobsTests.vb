@@ -6,7 +6,7 @@ Imports Xunit
 ''' <summary>
 ''' Address jobs from the main window's address nodes, on a fresh stand-in database.
 ''' </summary>
-Public Class AdrJobs2Tests
+Public Class AdrNodeJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
@@ -421,7 +421,7 @@ Public Class AdrJobs2Tests
 End Class
 
 ''' <summary>Address jobs of the main window's ribbon, behind the licence check as the main window is opened.</summary>
-Public Class AdrJobs2MainWindowTests
+Public Class AdrRibbonJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

@@ -7,7 +7,7 @@ Imports Xunit
 ''' Planning jobs: the crew schedule, opened as the main window opens it, on rows the tests make, on a
 ''' fresh stand-in database.
 ''' </summary>
-Public Class PlanJobs2Tests
+Public Class PlanCrewScheduleJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath

@@ -6,7 +6,7 @@ Imports Xunit
 ''' EUDR and measures: the EUDR statement's timber-entries page and the measure's other pages, opened as
 ''' the main window opens them, behind the licence check, on rows the tests make, on a fresh stand-in database.
 ''' </summary>
-Public Class FbwJobs3Tests
+Public Class FbwMeasurePageJobsTests
     Inherits MainWindowTest
 
     Public Sub New()

@@ -6,7 +6,7 @@ Imports ObneZo.Tests.HabJobsTests
 ''' <summary>
 ''' Timber: stack members deleted from the timber list's entry form, the serial change of notices.
 ''' </summary>
-Public Class HabJobs2Tests
+Public Class HabPileNoticeJobsTests
     Inherits FreshDatabaseTest
 
     Private ReadOnly _iniBefore As String = LanviVo.C_SharedData.IniFilePath
@@ -385,7 +385,7 @@ Public Class HabJobs2Tests
             Sub(f)
                 Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
                 xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpPolterdaten")
-                Dim tm = LogistikJobs2Tests.OnDialog(Of Global.ObneZo.F_BELLEREL_Polter_Mengen)(
+                Dim tm = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_BELLEREL_Polter_Mengen)(
                     Sub(d) shown = String.Join(" ", {"uchMe", "uchMe2", "ucnURSPRUNG_MENGE", "ucnURSPRUNG_MENGE2", "ucnDPR_VERKAUF", "ucnDPR_VERKAUF2"}.Select(Function(n) Field(Of Object)(d, n).Value.ToString)), inDialog)
                 Try
                     Field(Of DevExpress.XtraBars.BarButtonItem)(xtc.SelectedTabPage.Controls(0), "bbiMengen").PerformClick()

@@ -7,7 +7,7 @@ Imports Xunit
 ''' Invoices and offers: an offer printed through the report program, the SEPA files in the
 ''' chosen schema version, a receipt listed on its node; behind the licence check, on a fresh stand-in database.
 ''' </summary>
-Public Class RechJobs3Tests
+Public Class RechPrintSepaJobsTests
     Inherits MainWindowTest
 
     Public Sub New()
