@@ -210,7 +210,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub A5_MailToTheSelectedAddresses_GoesThroughTheSmtpAccountOfTheSettings()
+    Public Sub MailToTheSelectedAddresses_GoesThroughTheSmtpAccountOfTheSettings()
         MailAccount("USER")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example'), (N'OHNE', N'Ohne', N'Ohne', N''), (N'MAIER', N'Maier', N'Maier', N'maier@holz.example')")
         Using MailDialog(Nothing, "Holzmarkt 2027")
@@ -227,7 +227,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub A5_MailWithAnApostropheInItsSubject_IsJournaledAsTyped()
+    Public Sub MailWithAnApostropheInItsSubject_IsJournaledAsTyped()
         MailAccount("USER")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME, EMAIL) VALUES (N'HUBER', N'Huber', N'Huber', N'huber@wald.example')")
         Using MailDialog(Nothing, "Holz für's Sägewerk")
@@ -243,7 +243,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub C4_QueuedMails_SentInTheBackgroundThroughTheDispatchAccount()
+    Public Sub QueuedMails_SentInTheBackgroundThroughTheDispatchAccount()
         ' The dispatch window checks the logistics account before it starts; the mails go through the dispatch account.
         MailAccount("LOGISTIK_JALVEVIA")
         MailAccount("VERSANDMODUL")
@@ -266,7 +266,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub C4_QueuedMailShownInTheMailDialog_TheTextTypedThereIsSent()
+    Public Sub QueuedMailShownInTheMailDialog_TheTextTypedThereIsSent()
         MailAccount("VERSANDMODUL")
         WriteRight("VERSAND_MAIL_NO")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO MAILVERSAND (MODUL, AN, VON, BETREFF, INHALT_TEXT, IST_EMAIL, IST_BEARBEITUNG, ID_USERS, ID_ACL) VALUES " &
@@ -294,7 +294,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub C4_AnInvoiceQueuedFromItsNode_SentThroughTheDispatchModuleToItsCustomer()
+    Public Sub AnInvoiceQueuedFromItsNode_SentThroughTheDispatchModuleToItsCustomer()
         MailAccount("LOGISTIK_JALVEVIA")
         MailAccount("VERSANDMODUL")
         WriteRight("RECHFA_KUNDE")
@@ -320,7 +320,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub C4_PrintJobs_ShownForPrinting_AndMarkedPrinted()
+    Public Sub PrintJobs_ShownForPrinting_AndMarkedPrinted()
         WriteRight("VERSAND_DRUCK_NO")
         Dim doc As String = Path.Combine(_dir, "Lieferschein_L-3.pdf")
         File.WriteAllText(doc, "%PDF-1.4 Lieferschein L-3")
@@ -340,7 +340,7 @@ Public Class NetJobsTests
     End Sub
 
     <Fact>
-    Public Sub V2_ContractXmlMailed_TheAttachedFileHoldsTheContract()
+    Public Sub ContractXmlMailed_TheAttachedFileHoldsTheContract()
         MailAccount("USER")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER, IST_RECHNUNG) VALUES (N'KAUF', N'Kauf', N'KAUF', 0, 1)")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO ADR (KURZ, KURZBEZEICHNUNG, NAME) VALUES (N'SAEGE', N'Saegewerk Huber', N'Huber')")
