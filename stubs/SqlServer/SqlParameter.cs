@@ -108,8 +108,7 @@ namespace Microsoft.Data.SqlClient
 
         public object Clone()
         {
-            var p = (SqlParameter)MemberwiseClone();
-            return p;
+            return MemberwiseClone();
         }
 
         public override string ToString() => ParameterName;
