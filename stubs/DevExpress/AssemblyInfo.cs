@@ -1,4 +1,4 @@
-// Stand-in for the DevExpress library: AssemblyInfo (assembly names that attributes of the first commit's files name).
+// Stand-in for the DevExpress library: AssemblyInfo (assembly names that attributes of the parts' own DevExpress files name).
 
 
 public static class AssemblyInfo
