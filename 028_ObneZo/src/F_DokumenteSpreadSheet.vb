@@ -54,8 +54,7 @@ Partial Public Class F_DokumenteSpreadSheet
 
             ' While Caption is empty, every read builds a new timestamped name, so two reads can
             ' differ.
-            Dim defaultName = "NewSheet_" & Now().ToString("yyyyMMdd_HHmmss") & ".xlsx"
-            Return defaultName
+            Return "NewSheet_" & Now().ToString("yyyyMMdd_HHmmss") & ".xlsx"
         End Get
     End Property
 
