@@ -1,5 +1,0 @@
-Partial Class R_Adr02
-
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
