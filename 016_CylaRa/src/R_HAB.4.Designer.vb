@@ -1,4 +1,0 @@
-Partial Class R_HAB
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
