@@ -1,4 +1,0 @@
-Partial Class R_LohnMitarbeiterMonth
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
