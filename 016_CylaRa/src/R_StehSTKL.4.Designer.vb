@@ -1,5 +1,0 @@
-Partial Class R_StehSTKL
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-
-End Class
