@@ -1,5 +1,5 @@
 ' Designer of F_A_T_ZUSTEXTE (the additional texts' master table): the repo holds none, so it is written here from
-' the fields that F_A_T_ZUSTEXTE.2.vb declares and the items its handlers name, laid out plainly like F_A_T_KLST's.
+' the fields that F_A_T_ZUSTEXTE.Run.vb declares and the items its handlers name, laid out plainly like F_A_T_KLST's.
 Partial Class F_A_T_ZUSTEXTE
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 

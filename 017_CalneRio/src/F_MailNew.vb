@@ -1,4 +1,4 @@
-' Written from its callers (c_eMail.ShowEmail in C_Delete.9.vb, 028's C_VersandMail.Mail_Show_NG): no file of the
+' Written from its callers (c_eMail.ShowEmail in C_Delete.EMail.vb, 028's C_VersandMail.Mail_Show_NG): no file of the
 ' repository held F_MailNew. The mail to send, shown for editing (recipients, subject, text, attachments);
 ' Send sends it by SMTP with the given settings (default: the mail settings of C_AppSettings).
 Imports System.Windows.Forms

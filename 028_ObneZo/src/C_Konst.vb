@@ -1,6 +1,6 @@
 ' Constants that F_CIM's Run reads by these names; no part held the module. The values are the ones the form's own
 ' code uses elsewhere: the option CIM_FREIGABE_ABGLEICH (F_Cim_Abgleich), the table CIM_KOPF, the page captions of
-' the carrier categories (F_CIM.3's ColString keys 3650, 3642-3644), "=" for the ACL filter.
+' the carrier categories (F_CIM.RefreshData's ColString keys 3650, 3642-3644), "=" for the ACL filter.
 Public Module C_Konst
     Public Const NullI As Integer = 0
     Public Const One As Integer = 1
