@@ -41,7 +41,7 @@ Public Class C_BririvoLieferschein
     ''' </summary>
     Public Shared Function Eingabe_Feld(ByVal strTyp As String) As ArrayList
 
-        Dim colString As Collection = C_Loc.LoadColString(CStr("0"), CStr("2191,2192,2194,2196,2197,2198,2199,2200,2201,2202,2203,2204,2142,2149,2150,2205,2212,2213,511,2214,2215,2216,2217,2218,2219,2220,2221,2222,2223,2224,2225,2226,2642,2643,2644,2703,91,3002,3003,2708,3313,3314,2209,2210,2211,487,2542,2093,2543,2544,2545,2546,2547,2548,543,544,545,546,547,548,549,550,551,552,553,554,555,556,557,558,559,560,561,562,340,949,950,328,3246,3247,3248,2710"), "")
+        Dim colString As Collection = C_Loc.LoadColString("0", "2191,2192,2194,2196,2197,2198,2199,2200,2201,2202,2203,2204,2142,2149,2150,2205,2212,2213,511,2214,2215,2216,2217,2218,2219,2220,2221,2222,2223,2224,2225,2226,2642,2643,2644,2703,91,3002,3003,2708,3313,3314,2209,2210,2211,487,2542,2093,2543,2544,2545,2546,2547,2548,543,544,545,546,547,548,549,550,551,552,553,554,555,556,557,558,559,560,561,562,340,949,950,328,3246,3247,3248,2710", "")
 
         Dim tbl As New ArrayList
 
@@ -833,7 +833,7 @@ Public Class C_BririvoLieferschein
     ''' Returns "" when the user cancels or no number can be made, and callers treat "" as abort.
     ''' </summary>
     Private Shared Function getLieferscheinNummer(ByVal isVorlage As Boolean, ByRef intNumber_ As Integer) As String
-        Dim colLang As Collection = C_Loc.LoadColString(CStr("0"), CStr("2864,2215"), "")
+        Dim colLang As Collection = C_Loc.LoadColString("0", "2864,2215", "")
         Dim sName As String = ""
         ' Templates get a typed name instead of a generated number, and intNumber_ stays 0.
         If isVorlage = True Then
@@ -869,7 +869,7 @@ Public Class C_BririvoLieferschein
 
         Dim _Name As String = ""
         _intNumber = 0
-        Dim colString As Collection = C_Loc.LoadColString(CStr("0"), CStr("2180,2215"), "")
+        Dim colString As Collection = C_Loc.LoadColString("0", "2180,2215", "")
 
         Dim vText As New ucText
         Dim iv As New C_GenNr("LIEFERSCHEIN")
@@ -1223,7 +1223,7 @@ Ende:
         ' Cancels a note by setting DATUM_STORNO. A matched note also loses its HAB links, after a
         ' stronger question. Returns True only when the note was cancelled.
         Dim bolResult As Boolean = False
-        Dim colLang As Collection = C_Loc.LoadColString(Int32.Parse("1"), CStr("2180"), "")
+        Dim colLang As Collection = C_Loc.LoadColString(Int32.Parse("1"), "2180", "")
         ' Notes that are already cancelled are refused.
         If IsStorniertLieferschein(IdKopf) Then
             C_MssgBox.Meldung("FE-LG-02{" & colLang.Item("2180") & "}", ucMssgBoxTyp.Fehler)
