@@ -151,7 +151,6 @@ Public Class C_BririvoLieferschein
         Dim bolSendEmail As Boolean = False
         Dim dtb As DataTable = C_Data.Table("SELECT DATUM_SENDEN FROM LIEFERSCHEIN WHERE ID=0" & ID_Kopf)
 
-        ' 20240909 Jira SHS5-55
         If dtb.Rows.Count > 0 Then
             ' An empty or NULL DATUM_SENDEN counts as never sent.
             bolSendEmail = Not (dtb.Rows(0)("DATUM_SENDEN").ToString() = "")
@@ -170,7 +169,6 @@ Public Class C_BririvoLieferschein
         ' The JALVEVIA entry is written before any mail, so it exists even when sending fails.
         c_TDN.InsertIntoJALVEVIA(ID_Kopf, _StatusID)
 
-        ' 20240909 Jira SHS5-55
         If bolSendEmail Then
             bolSendEmail = send_JALVEVIA_Email(formParent, ID_Kopf, False, "")
         End If

@@ -77,7 +77,6 @@ Partial Public Class ucAngebotHolz_edit
             ' The leading "0" lets an empty part convert to 0, and "3" becomes "03", which is 3.
             ' Text that is not a number fails the conversion.
             NumberOfGroups = If(IsNothing(SAR(2)), 0, "0" & SAR(2).ToString)
-            ' Bug32090
             RefreshGrid()
         End If
         TBL = Nothing

@@ -204,7 +204,7 @@ Public Class C_Gen_LosVorgabe
             Case 13, 14 ' tGkl
                 strJoin = " LEFT JOIN T_GKL ON T_GKL.ID = LOS_VORGABE.ID_T_GKL"
                 ' je nach Bedarf Langbez anlegen sind 2 Typ anlegen
-            '' Ticket#2018041310000128 - Criteria wird von und bis löst aus STKL
+            '' Criteria wird von und bis löst aus STKL
             Case 15
                 strJoin = " LEFT JOIN T_STKL T_STKLVON ON T_STKLVON.ID = LOS_VORGABE.ID_T_STKL_VON"
             Case 16
