@@ -130,7 +130,7 @@ Partial Public Class F_Zeiterfassung
     End Sub
 
     Private Sub ucrBemerkung_KeyDown(sender As Object, e As KeyEventArgs)
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             ' The text is taken before DoEvents and written back afterwards. This drops whatever
             ' the pending Enter input changes, so the remark is saved without that line break.
             ' Ctrl+Enter skips the save.

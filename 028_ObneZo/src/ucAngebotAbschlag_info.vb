@@ -179,7 +179,7 @@ Public Class ucAngebotAbschlag_info
 
     Private Sub lueModeleAbschlag_KeyDown(sender As Object, e As KeyEventArgs) Handles lueModeleAbschlag.KeyDown
         ' Key codes 46 and 8 are Delete and Backspace. Saving model 0 clears the surcharge model.
-        If (e.KeyCode = 46 Or e.KeyCode = 8) And Not lueModeleAbschlag.Properties.ReadOnly Then
+        If (e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) And Not lueModeleAbschlag.Properties.ReadOnly Then
             sender.EditValue = Nothing
             C_Abschlag.SaveAngebotAbschlag(ID_Kopf, 0)
             C_Angebot.MakeTaxes(ID_Kopf)

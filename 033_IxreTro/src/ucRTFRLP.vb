@@ -333,7 +333,7 @@ Public Class ucRTFRLP
     Private Sub richTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles richTextBox.KeyDown
 
         ' delete
-        If e.KeyValue = 46 OrElse e.KeyValue = 8 Then
+        If e.KeyValue = Keys.Delete OrElse e.KeyValue = Keys.Back Then
             ' If readonly, disallow delete and backspace
             If IsReadOnlyMode() Then
                 e.Handled = True
