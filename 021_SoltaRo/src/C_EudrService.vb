@@ -1035,7 +1035,10 @@ Public Class C_EudrService
                     {"Action", "Eudr Service"}
                 }
             )
-            Dim token As String = Me.getLoginToken("LAT", "YOUR_PASSWORD", "EUDR")
+            ' The login password can be set by the option OBNEZO_WEBAPI_PASSWORD. An empty option
+            ' keeps the default.
+            Dim pPsw As String = C_LogistikDLL.OptionenGetText("OBNEZO_WEBAPI_PASSWORD")
+            Dim token As String = Me.getLoginToken("LAT", If(pPsw <> "", pPsw, "YOUR_PASSWORD"), "EUDR")
             client.DefaultRequestHeaders.Add(clientHeadName, clientHeadValue)
             client.DefaultRequestHeaders.Add("Authorization", "Bearer " & token)
 

@@ -7,6 +7,7 @@
 //   eudrGetDds {uuids} / eudrGetSd {items: [{uuid}]}: the overview of each kept statement.
 //   eudrGetDdsByIdentifiers / eudrGetSdByIdentifiers {referenceNumber, verificationNumber}: the kept statement.
 // A call without a token that a login gave gets 401; a call without Config.Username or Config.AuthKey is refused.
+// The passwords of the logins are kept, in their order.
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -22,6 +23,7 @@ namespace ObneZoWebApi
         private readonly HttpListener _listener = new HttpListener();
         private readonly HashSet<string> _tokens = new HashSet<string>();
         private readonly List<Statement> _statements = new List<Statement>();
+        private readonly List<string> _passwords = new List<string>();
         private int _number;
 
         /// <summary>A statement kept with what the EUDR system gives it.</summary>
@@ -52,6 +54,12 @@ namespace ObneZoWebApi
             LocalHost.RunUntilStopped(api.Url);
         }
 
+        /// <summary>The passwords of the logins so far, in their order.</summary>
+        public List<string> Passwords
+        {
+            get { lock (_passwords) return _passwords.ToList(); }
+        }
+
         /// <summary>The statements submitted so far, in their order.</summary>
         public List<Statement> Statements
         {
@@ -74,6 +82,7 @@ namespace ObneZoWebApi
                     Reply(ctx, 401, Failure("UserName is required", "LOGIN"));
                     return;
                 }
+                lock (_passwords) _passwords.Add((string)body["Password"]);
                 string token = Guid.NewGuid().ToString("N");
                 lock (_tokens) _tokens.Add(token);
                 Reply(ctx, 200, new JObject { ["token"] = token });

@@ -286,6 +286,7 @@ Public Class FbwJobsMainWindowTests
     <Fact>
     Public Sub EUDR_StatementWithItsProductProducerAndPlot_Submitted_KeepsItsUUID_AndIsFetchedBack()
         EudrStatement()
+        LanviVo.C_Optionen.SetText("OBNEZO_WEBAPI_PASSWORD", "api-geheim")
         For Each s In {"INSERT INTO EUDR_PRODUKT (ID_EUDR_KOPF, NHM_NUMMER, BESCHREIBUNG, MASSE_KG) VALUES (1, N'4403', N'Fichte Stammholz', 25000)",
                        "INSERT INTO EUDR_PRODUKT_DETAIL (ID_EUDR_PRODUKT, NAME, NAME_LATEIN) VALUES (1, N'Fichte', N'Picea abies')",
                        "INSERT INTO EUDR_PRODUKT_PRODUZENT (ID_EUDR_PRODUKT, NAME, ID_T_NATIONEN) VALUES (1, N'Waldbauer', 1)",
@@ -297,6 +298,7 @@ Public Class FbwJobsMainWindowTests
         Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
         Dim shown = Messages()
         Assert.Contains("IN-G1-20", shown)
+        Assert.Equal({"api-geheim"}, _api.Passwords.Distinct())
         Dim kept = _api.Statements.Single()
         Dim sent = kept.Request.ToString(Newtonsoft.Json.Formatting.None)
         For Each part In {"""Username"":""fbg-nord""", """AuthKey"":""geheim""", """internalReferenceNumber"":""EUDR-2026-1""", """hsHeading"":""4403""",
