@@ -43,6 +43,15 @@ Public Class C_PasswordEncryption
     '''<summary>Nonce-Größe für AES-GCM (96 Bits)</summary>
     Private Const AES_GCM_NONCE_SIZE As Integer = 12
 
+    '''<summary>Salz-Größe für die Schlüsselableitung (128 Bits)</summary>
+    Private Const KDF_SALT_SIZE As Integer = 16
+
+    '''<summary>PBKDF2-Iterationen für die Schlüsselableitung</summary>
+    Private Const KDF_ITERATIONS As Integer = 100000
+
+    '''<summary>Kennung für Werte mit Salz (PBKDF2); Werte ohne Kennung sind mit SHA256 ohne Salz verschlüsselt</summary>
+    Private Const SALTED_FORMAT As String = "S:"
+
     '''<summary>Kennung für DPAPI-verschlüsselte simple Passwörter</summary>
     Public Const EncryptionCode_DPAPI As String = "ENC2"
 
@@ -212,15 +221,15 @@ Public Class C_PasswordEncryption
     ''' Verschlüsselt ein Passwort mit dem Master Password (AES-256-GCM).
     ''' 
     ''' Sicherheitsfeatures:
-    ''' - SHA256 Key Derivation (Master Password → AES-256 Key)
+    ''' - PBKDF2-SHA256 Key Derivation mit zufälligem Salz (Master Password → AES-256 Key)
     ''' - Random 96-bit Nonce pro Verschlüsselung
     ''' - AES-GCM authenticated encryption (AEAD)
     ''' 
-    ''' Format: Base64(nonce(12) + tag(16) + ciphertext)
+    ''' Format: "S:" + Base64(salt(16) + nonce(12) + tag(16) + ciphertext)
     ''' </summary>
     ''' <param name="pPlainText">Das zu verschlüsselnde Passwort (Klartext)</param>
     ''' <param name="pMasterPassword">Das Master Password zur Key Derivation</param>
-    ''' <returns>Base64-encodierter verschlüsselter String (nonce + tag + ciphertext)</returns>
+    ''' <returns>"S:" + Base64-encodierter verschlüsselter String (salt + nonce + tag + ciphertext)</returns>
     ''' <exception cref="System.ArgumentNullException">Wenn pPlainText oder pMasterPassword leer sind</exception>
     ''' <exception cref="System.Security.Cryptography.CryptographicException">Bei Kryptographie-Fehlern</exception>
     ''' <remarks>
@@ -241,14 +250,16 @@ Public Class C_PasswordEncryption
             Throw New ArgumentNullException(NameOf(pMasterPassword), "Master Password cannot be empty.")
         End If
 
-        ' Abgeleiteten Schlüssel ableiten (Master Password → AES-256 Key via SHA256)
-        Dim keyBytes As Byte() = DeriveKey(pMasterPassword)
-
-        ' Zufällige Nonce erzeugen (12 Bytes für GCM, cryptographically secure)
+        ' Zufälliges Salz und zufällige Nonce erzeugen (12 Bytes für GCM, cryptographically secure)
+        Dim salt As Byte() = New Byte(KDF_SALT_SIZE - 1) {}
         Dim nonce As Byte() = New Byte(AES_GCM_NONCE_SIZE - 1) {}
         Using rng As RandomNumberGenerator = RandomNumberGenerator.Create()
+            rng.GetBytes(salt)
             rng.GetBytes(nonce)
         End Using
+
+        ' Abgeleiteten Schlüssel ableiten (Master Password + Salz → AES-256 Key via PBKDF2)
+        Dim keyBytes As Byte() = DeriveKey(pMasterPassword, salt)
 
         ' Klartext in Bytes konvertieren
         Dim plaintext As Byte() = Encoding.UTF8.GetBytes(pPlainText)
@@ -266,13 +277,14 @@ Public Class C_PasswordEncryption
             )
         End Using
 
-        ' Format: [Nonce(12)][Tag(16)][Ciphertext(N)]
-        Dim combined As Byte() = New Byte(nonce.Length + tag.Length + ciphertext.Length - 1) {}
-        Buffer.BlockCopy(nonce, 0, combined, 0, nonce.Length)
-        Buffer.BlockCopy(tag, 0, combined, nonce.Length, tag.Length)
-        Buffer.BlockCopy(ciphertext, 0, combined, nonce.Length + tag.Length, ciphertext.Length)
+        ' Format: [Salt(16)][Nonce(12)][Tag(16)][Ciphertext(N)]
+        Dim combined As Byte() = New Byte(salt.Length + nonce.Length + tag.Length + ciphertext.Length - 1) {}
+        Buffer.BlockCopy(salt, 0, combined, 0, salt.Length)
+        Buffer.BlockCopy(nonce, 0, combined, salt.Length, nonce.Length)
+        Buffer.BlockCopy(tag, 0, combined, salt.Length + nonce.Length, tag.Length)
+        Buffer.BlockCopy(ciphertext, 0, combined, salt.Length + nonce.Length + tag.Length, ciphertext.Length)
 
-        Return Convert.ToBase64String(combined)
+        Return SALTED_FORMAT & Convert.ToBase64String(combined)
 
     End Function
 
@@ -282,7 +294,7 @@ Public Class C_PasswordEncryption
     ''' Bei falscher Master Password schlägt die Tag-Verifizierung fehl
     ''' (Authentifizierung schlägt fehl = falscher Key).
     ''' </summary>
-    ''' <param name="pEncryptedText">Base64-encodierter verschlüsselter String (nonce + tag + ciphertext)</param>
+    ''' <param name="pEncryptedText">"S:" + Base64(salt + nonce + tag + ciphertext), oder Base64(nonce + tag + ciphertext) ohne Salz</param>
     ''' <param name="pMasterPassword">Das Master Password zur Key Derivation</param>
     ''' <returns>Entschlüsseltes Passwort (Klartext)</returns>
     ''' <exception cref="System.ArgumentNullException">Wenn pEncryptedText oder pMasterPassword leer sind</exception>
@@ -306,10 +318,19 @@ Public Class C_PasswordEncryption
             Throw New ArgumentNullException(NameOf(pMasterPassword), "Master Password cannot be empty.")
         End If
 
-        ' Abgeleiteten Schlüssel ableiten (Master Password → AES-256 Key via SHA256)
-        Dim keyBytes As Byte() = DeriveKey(pMasterPassword)
+        ' Mit Kennung "S:" steht das Salz vor der Nonce; ohne Kennung ist der Key ein SHA256 ohne Salz
+        Dim salt As Byte() = Nothing
+        Dim combined As Byte()
+        If pEncryptedText.StartsWith(SALTED_FORMAT) Then
+            combined = Convert.FromBase64String(pEncryptedText.Substring(SALTED_FORMAT.Length))
+            salt = combined.Take(KDF_SALT_SIZE).ToArray()
+            combined = combined.Skip(KDF_SALT_SIZE).ToArray()
+        Else
+            combined = Convert.FromBase64String(pEncryptedText)
+        End If
 
-        Dim combined As Byte() = Convert.FromBase64String(pEncryptedText)
+        ' Abgeleiteten Schlüssel ableiten (Master Password → AES-256 Key)
+        Dim keyBytes As Byte() = DeriveKey(pMasterPassword, salt)
 
         ' Komponenten aus dem kombinierten Array extrahieren
         Dim nonce As Byte() = New Byte(AES_GCM_NONCE_SIZE - 1) {}
@@ -349,7 +370,7 @@ Public Class C_PasswordEncryption
     ''' ohne das eigentliche Master Password im Klartext speichern zu müssen.
     ''' </summary>
     ''' <param name="pMasterPassword">Das Master Password</param>
-    ''' <returns>Verschlüsselter Verifizierungstoken (nonce + tag + ciphertext, Base64-encodiert)</returns>
+    ''' <returns>Verschlüsselter Verifizierungstoken ("S:" + salt + nonce + tag + ciphertext, Base64-encodiert)</returns>
     ''' <exception cref="System.ArgumentNullException">Wenn pMasterPassword leer ist</exception>
     ''' <example>
     ''' ' Verifizierungstoken erstellen
@@ -489,14 +510,21 @@ Public Class C_PasswordEncryption
     ' ============================================================================
 
     ''' <summary>
-    ''' Leitet einen 256-Bit-Schlüssel vom Master Password ab (SHA256).
+    ''' Leitet einen 256-Bit-Schlüssel vom Master Password ab (PBKDF2-SHA256 mit Salz).
     ''' 
-    ''' Hinweis: Ein SHA256-Hash ohne Salz und Iterationen ist schwächer als PBKDF2 oder Argon2
-    ''' und kann Brute-Force-Angriffen weniger gut widerstehen.
+    ''' Ohne Salz (Werte ohne Kennung "S:", nur noch gelesen) ist der Schlüssel ein SHA256-Hash
+    ''' ohne Salz und Iterationen.
     ''' </summary>
     ''' <param name="pMasterPassword">Das Master Password</param>
+    ''' <param name="pSalt">Das Salz des Wertes, Nothing für Werte ohne Kennung "S:"</param>
     ''' <returns>256-Bit-Schlüssel (32 Bytes)</returns>
-    Private Shared Function DeriveKey(pMasterPassword As String) As Byte()
+    Private Shared Function DeriveKey(pMasterPassword As String, pSalt As Byte()) As Byte()
+
+        If pSalt IsNot Nothing Then
+            Using kdf As New Rfc2898DeriveBytes(pMasterPassword, pSalt, KDF_ITERATIONS, HashAlgorithmName.SHA256)
+                Return kdf.GetBytes(32)
+            End Using
+        End If
 
         ' SHA256 Hash als Key Derivation
         Using sha As SHA256 = System.Security.Cryptography.SHA256.Create()
