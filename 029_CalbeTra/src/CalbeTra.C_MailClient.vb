@@ -711,8 +711,8 @@ Partial Public Class C_MailClient
 
       _service.Url = New Uri(_mailSettings.SmtpHost)
 
-      ' Exchange verwendet selbstsigniertes Zertifikat – deshalb müssen wird das akzeptieren:
-      _service.ServerCertificateValidationCallback = Function(sender, cert, chain, errors) True
+      ' Das Zertifikat des Exchange-Servers wird nur ohne Fehler der TLS-Prüfung akzeptiert; ein selbstsigniertes muss dem Rechner vertraut sein:
+      _service.ServerCertificateValidationCallback = Function(sender, cert, chain, errors) errors = System.Net.Security.SslPolicyErrors.None
 
     Catch ex As Exception
       AddErrorMsg("EWS - ExchangeService Fehler: " & vbCrLf & vbCrLf & ex.ToString)
