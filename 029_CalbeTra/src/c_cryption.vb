@@ -41,7 +41,7 @@ Public Class c_cryption
             Next
 
             m_byteText = bytes.ToArray
-            Dim ascEnc As New ASCIIEncoding()
+            Dim ascEnc As New UTF8Encoding()
             decryptStr = ascEnc.GetString(m_byteText)
 
         Catch ex As Exception
@@ -88,7 +88,7 @@ Public Class c_cryption
 
         SetValue(pKey, pIv)
         Dim encryptStr As String
-        Dim ascEnc As New ASCIIEncoding()
+        Dim ascEnc As New UTF8Encoding()
         Dim byteText As Byte() = ascEnc.GetBytes(s)
         encryptStr = BitConverter.ToString(byteText).Replace("-", "")
         Return encryptStr

@@ -14,6 +14,7 @@ Public Class CalbeTraTests
         Assert.Equal("486F6C7A2032303236", lHex)
         Assert.Equal("Holz 2026", c_cryption.decrypt("key", "iv", lHex))
         Assert.Equal("---", c_cryption.decrypt("key", "iv", "ZZ"))
+        Assert.Equal("Pöst-Fach§26", c_cryption.decrypt("key", "iv", c_cryption.encrypt("key", "iv", "Pöst-Fach§26")))
     End Sub
 
     <Fact>
