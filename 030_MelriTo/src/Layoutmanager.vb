@@ -35,6 +35,26 @@ Public Class Layoutmanager
     End Property
 
 
+    ''' <summary>
+    ''' Lets only the types that stored layouts hold resolve during deserialization. Any other type
+    ''' name raises SerializationException.
+    ''' </summary>
+    Private NotInheritable Class LayoutBinder
+        Inherits Runtime.Serialization.SerializationBinder
+        Private Shared ReadOnly AllowedTypes As Type() = {
+            GetType(FormStateInfo), GetType(ControlStateInfo), GetType(GridViewStateInfo), GetType(SplitterContainerStateInfo),
+            GetType(UcHelpStateInfo), GetType(TreeListStateInfo), GetType(XtraTabStateInfo), GetType(ColumnStateInfo),
+            GetType(List(Of ControlStateInfo)), GetType(List(Of ColumnStateInfo)), GetType(List(Of Int32)),
+            GetType(ControlStateInfo()), GetType(ColumnStateInfo()),
+            GetType(Drawing.Point), GetType(Drawing.Size), GetType(Drawing.Rectangle),
+            GetType(FormWindowState), GetType(Windows.Forms.Orientation), GetType(TabOrientation), GetType(MemoryStream)}
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim lType As Type = Type.GetType(typeName & ", " & assemblyName)
+            If lType IsNot Nothing AndAlso AllowedTypes.Contains(lType) Then Return lType
+            Throw New Runtime.Serialization.SerializationException("Unexpected type in stored layout: " & typeName)
+        End Function
+    End Class
+
     Private Shared Function SqlText(ByVal pValue As String) As String
         Return If(pValue, "").Replace("'", "''")
     End Function
@@ -136,6 +156,7 @@ Public Class Layoutmanager
         Dim loadFromStream As New Action(
             Sub()
                 Dim b As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                b.Binder = New LayoutBinder
                 Dim ms As MemoryStream = CType(b.Deserialize(m), MemoryStream)
                 ms.Position = 0
                 pRC.Toolbar.RestoreLayoutFromStream(ms)
@@ -799,6 +820,7 @@ Public Class Layoutmanager
                 Function(bData As Byte())
                     Using ms As New MemoryStream(bData)
                         Dim b As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                        b.Binder = New LayoutBinder
                         Return CType(b.Deserialize(ms), FormStateInfo)
                     End Using
                 End Function)
