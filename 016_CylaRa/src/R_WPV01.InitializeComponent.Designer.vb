@@ -804,7 +804,7 @@ Partial Class R_WPV01
         '
         'xrtcNachweisLeistDatumData
         '
-        Me.xrtcNachweisLeistDatumData.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "wfp_REP_WPV_KOPF_SEL.wfp_REP_WPV_KOPF_SEL_wfp_REP_WPV_NACHWEIS_SEL.DATUM_RECH", "{0:dd.MM.yyyy}")})
+        Me.xrtcNachweisLeistDatumData.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "wfp_REP_WPV_KOPF_SEL.wfp_REP_WPV_KOPF_SEL_wfp_REP_WPV_NACHWEIS_SEL.DATUM_LEIST", "{0:dd.MM.yyyy}")})
         Me.xrtcNachweisLeistDatumData.Name = "xrtcNachweisLeistDatumData"
         Me.xrtcNachweisLeistDatumData.StylePriority.UseTextAlignment = False
         Me.xrtcNachweisLeistDatumData.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleLeft

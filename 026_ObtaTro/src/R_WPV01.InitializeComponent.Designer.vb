@@ -871,7 +871,7 @@ Partial Public Class R_WPV01
         '
         'xrtcNachweisLeistDatumData
         '
-        Me.xrtcNachweisLeistDatumData.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[DATUM_RECH]")})
+        Me.xrtcNachweisLeistDatumData.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[DATUM_LEIST]")})
         Me.xrtcNachweisLeistDatumData.Name = "xrtcNachweisLeistDatumData"
         Me.xrtcNachweisLeistDatumData.StylePriority.UseTextAlignment = False
         Me.xrtcNachweisLeistDatumData.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleLeft

@@ -226,7 +226,7 @@ Public Class ObneZoReportsTests
         Exec("INSERT INTO WPV_KOPF (NUMMER, ID_ACL) VALUES (N'WPV-10', 1)")
         Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF, ID_T_MASSNAHME, ORTSNAME) VALUES (1, 1, N'Hangwald')")
         Exec("INSERT INTO WPV_PLAN (ID_WPV_KOPF, ORTSNAME) VALUES (2, N'Talgrund')")
-        Exec("INSERT INTO WPV_NACHWEIS (ID_WPV_KOPF, NUMMER_RECH) VALUES (1, N'R-5')")
+        Exec("INSERT INTO WPV_NACHWEIS (ID_WPV_KOPF, DATUM_RECH, NUMMER_RECH, DATUM_LEIST) VALUES (1, '2026-03-02', N'R-5', '2026-02-10')")
         Exec("INSERT INTO T_GEMARKUNG (KURZ, GEMARKUNG, FLURSTUECK) VALUES (N'AU', N'Au', N'12/3')")
         Exec("INSERT INTO WPV_PLAN_T_GEMARKUNG (ID_WPV_PLAN, ID_T_GEMARKUNG) VALUES (1, 1)")
 
@@ -239,7 +239,7 @@ Public Class ObneZoReportsTests
         ' The other contract's plan line is not in this one's (the plan, proof and plot queries take no id: the relation picks).
         Assert.Single(lines, Function(l) l.Contains(vbTab & "Hangwald" & vbTab & "Durchforstung"))
         Assert.DoesNotContain(lines, Function(l) l.Contains("Talgrund"))
-        Assert.Single(lines, Function(l) l.Contains(vbTab & "R-5" & vbTab))
+        Assert.Single(lines, Function(l) l.Contains("02.03.2026" & vbTab & "R-5" & vbTab & "10.02.2026"))
         Assert.Single(lines, Function(l) l.Contains("Au" & vbTab & "12/3"))
     End Sub
 
