@@ -67,7 +67,7 @@ namespace DevExpress.XtraEditors.Behaviors
 			}
 			/// <summary>
 			/// For scroll-annotation properties, only "Type" and the settings of the checks,
-			/// selections, values and focus annotations are allowed; for other properties, any
+			/// selection, search-result and focus annotations are allowed; for other properties, any
 			/// non-empty name is allowed.
 			/// </summary>
 			bool IBehaviorPropertiesFilter.AllowProperty(BehaviorProperties properties, string propertyName)
@@ -76,8 +76,8 @@ namespace DevExpress.XtraEditors.Behaviors
 					return
 						string.Equals("Type", propertyName, StringComparison.Ordinal) ||
 						AllowProperty(ScrollAnnotationType.Checks, propertyName) ||
-						AllowProperty(ScrollAnnotationType.Selections, propertyName) ||
-						AllowProperty(ScrollAnnotationType.Values, propertyName) ||
+						AllowProperty(ScrollAnnotationType.Selection, propertyName) ||
+						AllowProperty(ScrollAnnotationType.SearchResult, propertyName) ||
 						AllowProperty(ScrollAnnotationType.Focus, propertyName);
 				}
 				return !string.IsNullOrEmpty(propertyName);
@@ -88,8 +88,8 @@ namespace DevExpress.XtraEditors.Behaviors
 					return
 						string.Equals("Type", propertyName, StringComparison.Ordinal) ||
 						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.Checks, propertyName) ||
-						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.Selections, propertyName) ||
-						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.Values, propertyName) ||
+						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.Selection, propertyName) ||
+						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.SearchResult, propertyName) ||
 						ShowProperty((IScrollAnnotationsBehaviorProperties)properties, ScrollAnnotationType.Focus, propertyName);
 				}
 				return !string.IsNullOrEmpty(propertyName);
