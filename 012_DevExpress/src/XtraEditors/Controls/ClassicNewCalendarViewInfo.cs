@@ -118,9 +118,9 @@ namespace DevExpress.XtraEditors.Controls {
 		protected internal override void UpdateSkinNavigationButton(CalendarNavigationButtonViewInfo vi) {
 			base.UpdateSkinNavigationButton(vi);
 			if(vi.Kind == CalendarNavigationButtonPredefines.Left || vi.Kind == CalendarNavigationButtonPredefines.Right) {
-				// Both Left and Right buttons use the header's left-arrow element with no
+				// Left and Right buttons use the header's left- and right-arrow elements with no
 				// background; all other kinds get no skin elements at all.
-				vi.SkinElement = ((ClassicNewCalendarHeaderViewInfo)Header).GetLeftArrowElement();
+				vi.SkinElement = vi.Kind == CalendarNavigationButtonPredefines.Right ? ((ClassicNewCalendarHeaderViewInfo)Header).GetRightArrowElement() : ((ClassicNewCalendarHeaderViewInfo)Header).GetLeftArrowElement();
 				vi.BackgroundElement = null;
 				return;
 			}
