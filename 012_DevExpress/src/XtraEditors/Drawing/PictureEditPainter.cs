@@ -29,8 +29,8 @@ namespace DevExpress.XtraEditors.Drawing {
 		/// </summary>
 		protected override void DrawContent(ControlGraphicsInfoArgs info) {
 			base.DrawContent(info);
-			DrawImage(info);
 			DrawSkinInplaceBackground(info);
+			DrawImage(info);
 			DrawScrollSquareRectangle(info);
 			DrawCaption(info);
 			DrawContextButtons(info);
