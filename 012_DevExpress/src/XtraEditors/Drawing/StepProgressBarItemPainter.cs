@@ -13,7 +13,7 @@ namespace DevExpress.XtraEditors.Drawing {
 			DrawContentBlock(info, viewInfo.SecondBlockInfo);
 		}
 		/// <summary>
-		/// The fill, shadow and border actions are registered only when the default indicator is
+		/// The shadow, fill and border actions are registered only when the default indicator is
 		/// shown; the image action is always registered, last, so it draws over them.
 		/// </summary>
 		protected void DrawIndicator(ControlGraphicsInfoArgs info, ViewInfo.StepProgressBarItemViewInfo viewInfo) {
@@ -26,7 +26,7 @@ namespace DevExpress.XtraEditors.Drawing {
 					DrawIndicatorImage(info, customDrawArgs.ImageBounds, customDrawArgs.Image);
 			});
 			viewInfo.CustomDrawOwner.RaiseCustomDrawItemIndicator(customDrawArgs);
-			// DefaultDraw runs all registered actions in order: fill, shadow, border, image.
+			// DefaultDraw runs all registered actions in order: shadow, fill, border, image.
 			customDrawArgs.DefaultDraw();
 		}
 		protected virtual void DrawIndicatorImage(ControlGraphicsInfoArgs info, Rectangle bounds, Image image) {
@@ -34,13 +34,13 @@ namespace DevExpress.XtraEditors.Drawing {
 		}
 		private void DrawDefaultIndicator(GraphicsCache cache, ViewInfo.StepProgressBarItemViewInfo viewInfo, StepProgressBarItemIndicatorCustomDrawEventArgs customDrawArgs) {
 			Rectangle bounds = viewInfo.GetIndicatorBoundsForDraw();
-			customDrawArgs.SetDefaultDrawFillIndicator(delegate() {
-				if(viewInfo.ShouldFillIndicator)
-					FillIndicator(cache, bounds, customDrawArgs);
-			});
 			customDrawArgs.SetDefaultDrawIndicatorShadow(delegate() {
 				if(viewInfo.ControlViewInfo.ShouldDrawShadows(false, customDrawArgs.Item.IsActive))
 					DrawShadow(cache, bounds.Location, customDrawArgs);
+			});
+			customDrawArgs.SetDefaultDrawFillIndicator(delegate() {
+				if(viewInfo.ShouldFillIndicator)
+					FillIndicator(cache, bounds, customDrawArgs);
 			});
 			customDrawArgs.SetDefaultDrawIndicatorBorder(delegate() {
 				DrawIndicatorBorder(cache, bounds, customDrawArgs);
