@@ -408,7 +408,7 @@ namespace DevExpress.XtraEditors.Mask.Design {
             sealed class DistinctSpecifiersImpl : IEqualityComparer<StandardMaskSpecifier> {
                 public bool Equals(StandardMaskSpecifier x, StandardMaskSpecifier y) {
                     var xDesignInfo = x.Tag as Tuple<DesignInfo, MaskManagerInfo.Specifier>;
-                    var yDesignInfo = x.Tag as Tuple<DesignInfo, MaskManagerInfo.Specifier>;
+                    var yDesignInfo = y.Tag as Tuple<DesignInfo, MaskManagerInfo.Specifier>;
 
                     return xDesignInfo.Item2 != null && yDesignInfo.Item2 != null
                         && xDesignInfo.Item2.Equals(yDesignInfo.Item2);
