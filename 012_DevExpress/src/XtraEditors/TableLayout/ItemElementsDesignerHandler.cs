@@ -287,10 +287,9 @@ namespace DevExpress.XtraEditors.TableLayout {
             Rectangle contentBounds = info.GetContentBoundsByElement(element);
             TileItemElementViewInfo eView = info.Elements.FirstOrDefault(x => x.Element == element);
             Point newPoint =  point;
-            // Converts the pointer to content-relative coordinates less the grab offset. The Y
-            // offset is added rather than subtracted; it must match how GetDistance computes
-            // ElementDragOffset.
-            newPoint.Offset(-contentBounds.X - ElementDragOffset.X, -contentBounds.Y + ElementDragOffset.Y);
+            // Converts the pointer to content-relative coordinates less the grab offset; it must
+            // match how GetDistance computes ElementDragOffset.
+            newPoint.Offset(-contentBounds.X - ElementDragOffset.X, -contentBounds.Y - ElementDragOffset.Y);
             // Elements with text move their text location; only elements without text fall back to
             // moving the image.
             if(!string.IsNullOrEmpty(eView.Text)) {
