@@ -188,8 +188,8 @@ namespace DevExpress.XtraEditors.TextEditCore.Animations {
 				}
 				// The line is no longer selected: it fades out from its current opacity.
 				if(!hasLineInCollection) {
-					animation.StartFadeMs = this.TimerElapsedMs;
 					animation.StartOpacity = GetOpacity(animation);
+					animation.StartFadeMs = this.TimerElapsedMs;
 					animation.EndOpacity = 0;
 				}
 			}
