@@ -1037,8 +1037,8 @@ Public Class C_EudrService
             )
             ' The login password can be set by the option OBNEZO_WEBAPI_PASSWORD. An empty option
             ' keeps the default.
-            Dim pPsw As String = C_LogistikDLL.OptionenGetText("OBNEZO_WEBAPI_PASSWORD")
-            Dim token As String = Me.getLoginToken("LAT", If(pPsw <> "", pPsw, "YOUR_PASSWORD"), "EUDR")
+            Dim apiPassword As String = C_LogistikDLL.OptionenGetText("OBNEZO_WEBAPI_PASSWORD")
+            Dim token As String = Me.getLoginToken("LAT", If(apiPassword <> "", apiPassword, "YOUR_PASSWORD"), "EUDR")
             client.DefaultRequestHeaders.Add(clientHeadName, clientHeadValue)
             client.DefaultRequestHeaders.Add("Authorization", "Bearer " & token)
 
