@@ -39,7 +39,7 @@ Partial Public Class C_SyncADR
         ' The address must already exist; an empty result has no row 0.
         ID_Adr = DorlaVex.C_Data.Table(strSQL).Rows(0).Item(0)
 
-        Dim ObneZo_ADR_Zert As IEnumerable(Of XElement) = From xd1306 In ObneZo_ADR.Elements("ADRESSES").Elements("DATA").Elements("ADR").Elements("ADR_ZERT") Where xd1306.Elements("GUID").Value = strADR_GUID
+        Dim ObneZo_ADR_Zert As IEnumerable(Of XElement) = From xd1306 In ObneZo_ADR.Elements("ADRESSES").Elements("DATA").Elements("ADR").Elements("ADR_ZERT") Where xd1306.Elements("ADR_GUID").Value = strADR_GUID
         Dim ID_ADR_Zert As Integer = 0
 
         ' With no certificates the method returns True but leaves LogImpExp.IsSuccessful

@@ -355,6 +355,26 @@ Public Class CalneRioTests
         Assert.Equal("3 BU", $"{t.Rows(1)("ID")} {t.Rows(1)("HA")}")
     End Sub
 
+    <Fact>
+    Public Sub SyncADR_Zert_ImportsTheCertificatesThatReferToTheAddress()
+        C_Data.ExecuteSQL("CREATE TABLE ADR_LOSCHEN_LOG (ID INT IDENTITY(1,1) NOT NULL PRIMARY KEY, TABLE_NAME NVARCHAR(50) NULL, GUID NVARCHAR(50) NULL, DATUM DATETIME NULL)")
+        C_Data.ExecuteSQL("ALTER TABLE ADR_ZERT ADD LAST_ADR_IMP DATETIME NULL")
+        C_Data.ExecuteSQL("INSERT INTO ADR (NAME, GUID) VALUES ('Tann', 'a-1')")
+        C_Data.ExecuteSQL("INSERT INTO T_ZERT_ART (KURZ, LANG, UNZULASSIG) VALUES ('PEFC', 'PEFC', 0)")
+        Dim doc = XDocument.Parse("<ADRESSES><DATA><ADR><GUID>a-1</GUID><ADR_ZERT><GUID>z-1</GUID><ADR_GUID>a-1</ADR_GUID>" &
+            "<DATUM_ANDERUNG>05.03.2024 14:07:09</DATUM_ANDERUNG><DATUM>05.03.2024 14:07:09</DATUM><T_ZERT_ARTKURZ>PEFC</T_ZERT_ARTKURZ>" &
+            "<T_ZERT_ARTGUID>t-1</T_ZERT_ARTGUID><NUMMER>Z-77</NUMMER><DAT_VON>01.01.2024</DAT_VON><DAT_BIS></DAT_BIS>" &
+            "<ID_USERS></ID_USERS><ID_USERS_ANDERUNG></ID_USERS_ANDERUNG></ADR_ZERT></ADR></DATA><DATA_BINARY/></ADRESSES>")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.True(New C_SyncADR().SyncTableADR_Zert(doc, "a-1", "", "", New C_LogImpExp))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("Z-77", C_Data.Table("SELECT NUMMER FROM ADR_ZERT WHERE GUID = 'z-1'").Rows(0)(0))
+    End Sub
+
     ' A new top-level unit's code: pairs of digits, the first set, the rest "00".
     <Theory>
     <InlineData("03", True)>
