@@ -76,9 +76,9 @@ Public Class C_XrechValidationServicePeppol
                 For Each result In vResponse.Result
                     If result.Item IsNot Nothing Then
                         For Each item In result.Item
-                            ' Only the fatal level counts as an error. Every other level is
+                            ' The error and fatal levels count as errors. Every other level is
                             ' recorded as a warning.
-                            Dim isError As Boolean = (item.errorLevel = ErrorLevelType.fatal)
+                            Dim isError As Boolean = (item.errorLevel = ErrorLevelType.ERROR OrElse item.errorLevel = ErrorLevelType.fatal)
                             validationResult.AddError(isError, item.errorID, item.errorFieldName, item.errorText, item.errorLocation)
                         Next
                     End If
