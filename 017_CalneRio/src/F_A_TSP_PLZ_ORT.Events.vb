@@ -220,9 +220,7 @@ Partial Public Class F_A_TSP_PLZ_ORT
                 C_Data.ParBindInt32("ID_T_BUNDESLAND", IIf(uchBundesland.ValueID = "", Nothing, uchBundesland.ValueID)),
                 C_Data.ParBindInt32("ID_T_LANDKREIS", IIf(uchLandkreis.ValueID = "", Nothing, uchLandkreis.ValueID))
             }
-            C_Data.Table(Proc, Params)
-
-            RowIDInt32 = CInt(C_Data.Table("SELECT MAX(ID) FROM TSP_PLZ_ORT ").Rows(0)(0))
+            RowIDInt32 = CInt(C_Data.Table(Proc, Params).Rows(0)(0))
 
         Else
             ' In edit mode the key is the ID of the focused row, converted from its text.

@@ -232,17 +232,14 @@ Partial Public Class F_A_TSP_UFAKT_MWH
 
             If bbiNeu.Tag = "NEW" Then
 
-                ' The insert procedure only gets ORDNUNG and the factors. The lookup IDs are
-                ' written afterwards by ExecuteFormatSQL, using the new ID.
-                C_Data.Table("wfp_TSP_UFAKT_MWH_INS", New SqlParameter() {
+                ' The insert procedure only gets ORDNUNG and the factors and returns the new ID.
+                ' The lookup IDs are written afterwards by ExecuteFormatSQL, using that ID.
+                l_iId = CInt(C_Data.Table("wfp_TSP_UFAKT_MWH_INS", New SqlParameter() {
                             C_Data.ParBindDec("ORDNUNG", ucnOrdnung.ValueSize, ucnOrdnung.ValueDecimal, ucnOrdnung.Value),
                             C_Data.ParBindDec("UFAKT1", ucnUfakt1.ValueSize, ucnUfakt1.ValueDecimal, ucnUfakt1.Value),
                             C_Data.ParBindDec("UFAKT2", ucnUfakt2.ValueSize, ucnUfakt2.ValueDecimal, ucnUfakt2.Value),
                             C_Data.ParBindDec("UFAKT3", ucnUfakt3.ValueSize, ucnUfakt3.ValueDecimal, ucnUfakt3.Value),
-                            C_Data.ParBindDec("UFAKT4", ucnUfakt4.ValueSize, ucnUfakt4.ValueDecimal, ucnUfakt4.Value)})
-
-                ' The new row's ID is taken as the highest ID in the table.
-                l_iId = CInt(C_Data.Table("SELECT MAX(ID) FROM TSP_UFAKT_MWH").Rows(0)(0))
+                            C_Data.ParBindDec("UFAKT4", ucnUfakt4.ValueSize, ucnUfakt4.ValueDecimal, ucnUfakt4.Value)}).Rows(0)(0))
 
             Else
                 ' The focused row is still the edited one, because gvUfakt_BeforeLeaveRow only

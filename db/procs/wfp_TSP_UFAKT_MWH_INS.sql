@@ -1,4 +1,5 @@
 -- wfp_TSP_UFAKT_MWH_INS @ORDNUNG, @UFAKT1, @UFAKT2, @UFAKT3, @UFAKT4:
--- a new energy conversion factor (the form writes its lookups after) (F_A_TSP_UFAKT_MWH).
+-- a new energy conversion factor (the form writes its lookups after) (F_A_TSP_UFAKT_MWH); returns its ID.
 INSERT INTO TSP_UFAKT_MWH (ORDNUNG, UFAKT1, UFAKT2, UFAKT3, UFAKT4)
 VALUES (@ORDNUNG, @UFAKT1, @UFAKT2, @UFAKT3, @UFAKT4);
+SELECT SCOPE_IDENTITY() AS ID;
