@@ -1015,17 +1015,28 @@ End Property
         Dim bevOrderPosition As New BEVWSDL.OrderPosition
 
         Dim bevOrderPositionArray() As BEVWSDL.OrderPosition
+        Dim intStatusPoll As Integer = 0
         Do
 
             bevOrderStatusResponse =
                 client.getOrderStatus(New BEVWSDL.getOrderStatusRequest(myOrder.orderno)).getOrderStatusReturn
 
+            ' An error answer, or an order still not complete after 10 minutes, ends the wait.
+            If Not bevOrderStatusResponse.errors Is Nothing OrElse intStatusPoll >= 1200 Then
+                _bolIsValid = False
+                _strErrMessage = "Service Fehler: BEV_Abfrage [getOrderStatus]" & vbNewLine &
+                    If(bevOrderStatusResponse.errors Is Nothing, "Die Bestellung wurde nicht abgeschlossen.", bevOrderStatusResponse.errors(0).errorDesc)
+                Exit Sub
+            End If
+            intStatusPoll = intStatusPoll + 1
+
             ' With the orderposition we can retrieve the download url as well
             bevOrderPositionArray = bevOrderStatusResponse.orderposition
 
             System.Threading.Thread.Sleep(500)
-        Loop Until bevOrderPositionArray(0).orderStatus.id = "Abgeschlossen" And
-                    bevOrderPositionArray(1).orderStatus.id = "Abgeschlossen"
+        Loop Until Not bevOrderPositionArray Is Nothing AndAlso bevOrderPositionArray.Length > 1 AndAlso
+                    Not bevOrderPositionArray(0).orderStatus Is Nothing AndAlso bevOrderPositionArray(0).orderStatus.id = "Abgeschlossen" AndAlso
+                    Not bevOrderPositionArray(1).orderStatus Is Nothing AndAlso bevOrderPositionArray(1).orderStatus.id = "Abgeschlossen"
 
         piResult = 0
 
