@@ -244,6 +244,35 @@ Public Class ucEUDRKopf
             ids.Add(CInt(dtProdukt.Rows(idx)("ID")))
         Next
 
+        ' The grids show copies, so their rows are brought into the master tables first. A new row
+        ' (negative ID) is inserted as 0, and ExecuteFormatSQL hands its new ID back, which its
+        ' producers then take. A deleted product takes its producers with it.
+        SyncGridRows(TryCast(gcProdukt.DataSource, DataTable), dtProdukt)
+        SyncGridRows(TryCast(gcProduktProducent.DataSource, DataTable), dtProduktProducent)
+        For Each drProdukt As DataRow In dtProdukt.Rows
+            Dim idProdukt As Integer = Math.Max(CInt(drProdukt("ID")), 0)
+            If CBool(drProdukt("IS_DELETED")) Then
+                If idProdukt > 0 Then C_EUDR.Delete_Produkt(idProdukt)
+                Continue For
+            End If
+            LanviVo.C_Layout.ExecuteFormatSQL("EUDR_PRODUKT", "ID", idProdukt,
+                New Object(,) {{"ID_EUDR_KOPF", IdKopf}, {"NHM_NUMMER", drProdukt("NHM_NUMMER")}, {"BESCHREIBUNG", drProdukt("BESCHREIBUNG")},
+                               {"MASSE_KG", drProdukt("MASSE_KG")}, {"MASSE_FM", drProdukt("MASSE_FM")}, {"MENGE", drProdukt("MENGE")},
+                               {"MENGE_EINHEIT_NUMMER", drProdukt("MENGE_EINHEIT_NUMMER")}, {"GEO_OBJEKTE_SICHTBAR", drProdukt("GEO_OBJEKTE_SICHTBAR")}})
+            For Each drProducent As DataRow In dtProduktProducent.Select("ID_EUDR_PRODUKT = " & CInt(drProdukt("ID")))
+                Dim idProducent As Integer = Math.Max(CInt(drProducent("ID")), 0)
+                If CBool(drProducent("IS_DELETED")) Then
+                    If idProducent > 0 Then C_EUDR.Delete_ProduktProducent(idProducent)
+                    Continue For
+                End If
+                LanviVo.C_Layout.ExecuteFormatSQL("EUDR_PRODUKT_PRODUZENT", "ID", idProducent,
+                    New Object(,) {{"ID_EUDR_PRODUKT", idProdukt}, {"NAME", drProducent("NAME")}, {"ID_T_NATIONEN", drProducent("ID_T_NATIONEN")},
+                                   {"BESCHREIBUNG", drProducent("BESCHREIBUNG")}})
+            Next
+        Next
+        ' The reload gives the new rows their stored IDs, so a further save updates them.
+        RefreshData()
+
         Me.EnableButtons(True)
         Return IdKopf
 

@@ -265,4 +265,27 @@ Public Class FbwEudrPlanJobsTests
         Assert.Equal(0, DorlaVex.C_Data.Table("SELECT ID FROM OBRINO_PLAN_SONSTIGE").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub UcEUDRKopf_ProductWithAProducerAdded_Saved()
+        Sql("INSERT INTO EUDR_KOPF (NAME, UUID, ID_T_OPERATOR_TYPE, ID_ACL, ID_ACL_ORG) VALUES (N'EUDR-2026-6', N'u-6', 1, 1, 1)")
+        Using f As New Form, k As New CalneRio.ucEUDRKopf With {.IdKopf = 1}
+            f.Controls.Add(k)
+            f.Show()
+            k.Init()
+            k.ActionEdit(False)
+            NewProduct(k, "4403", "Fichte Stammholz", 25000D)
+            Dim gv = CType(M(k, "gvProdukt"), DevExpress.XtraGrid.Views.Grid.GridView), gp = CType(M(k, "gvProduktProducent"), DevExpress.XtraGrid.Views.Grid.GridView)
+            gv.UpdateCurrentRow()
+            gv.FocusedRowHandle = 0
+            gp.AddNewRow()
+            gp.SetRowCellValue(gp.FocusedRowHandle, "NAME", "Waldbauer")
+            gp.SetRowCellValue(gp.FocusedRowHandle, "ID_T_NATIONEN", 1)
+            gp.UpdateCurrentRow()
+            Assert.Equal(1, k.ActionSave())
+        End Using
+        Dim r = DorlaVex.C_Data.Table("SELECT P.ID_EUDR_KOPF, P.NHM_NUMMER, Z.NAME FROM EUDR_PRODUKT P INNER JOIN EUDR_PRODUKT_PRODUZENT Z ON Z.ID_EUDR_PRODUKT = P.ID")
+        Assert.True(1 = r.Rows.Count, Messages())
+        Assert.Equal("1|4403|Waldbauer", String.Join("|", r.Rows(0).ItemArray))
+    End Sub
+
 End Class
