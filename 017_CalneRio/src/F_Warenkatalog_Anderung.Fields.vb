@@ -36,7 +36,7 @@ Partial Public Class F_Warenkatalog_Anderung
 
     ''' <summary>
     ''' Locks every field whose key is not in arlUnlockFileds and, with bolClear, also resets its
-    ''' value. unlockCells is rebuilt from scratch here.
+    ''' value. unlockCells is rebuilt from scratch here, and locked price cells are emptied.
     ''' </summary>
     Private Sub LockFields(bolClear As Boolean)
         unlockCells = New ArrayList
@@ -138,6 +138,13 @@ Partial Public Class F_Warenkatalog_Anderung
                         MsgBox("ERROR")
                 End Select
             End If
+        Next
+
+        ' A locked price cell keeps no value, also in a row the grid has not drawn yet.
+        For j As Integer = 0 To abgvEinhPreise.RowCount - 1
+            For Each col As String In {"EINKAUF_PERC", "EINKAUF_ABSL", "EINKAUF_WERT", "VERKAUF_PERC", "VERKAUF_ABSL", "VERKAUF_WERT"}
+                If Not IsEdit(j, col) Then abgvEinhPreise.SetRowCellValue(j, col, DBNull.Value)
+            Next
         Next
     End Sub
 

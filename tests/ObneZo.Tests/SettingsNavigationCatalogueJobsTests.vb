@@ -370,4 +370,34 @@ Public Class SettingsNavigationCatalogueJobsTests
         Assert.True(firstStays)
     End Sub
 
+    <Fact>
+    Public Sub ProductsCatalogue_SerialChange_APurchasePriceLockedAgain_IsEmptied()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_PREISE (KURZ, LANG, LDNR) VALUES (N'VK', N'Verkauf', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Brennholz', 1)")
+        Dim failures As New List(Of Exception), kept As Object = Nothing
+        ' The field chooser: the chosen fields replaced by the price field pKey (1001 purchase, 1002 sale).
+        Dim choose = Function(pKey As String) LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_ColumnSelect)(
+            Sub(d)
+                Dim uc = Field(Of Object)(d, "UcColumnSelect1"), tl = Field(Of DevExpress.XtraTreeList.TreeList)(uc, "tlFields")
+                Field(Of Button)(uc, "bRemoveAll").PerformClick()
+                tl.Selection.Clear()
+                tl.Selection.Add(tl.FindNodes(Function(n) CStr(n.Tag) = "GENCOL" & pKey).Single())
+                Field(Of Button)(uc, "bAppendSelected").PerformClick()
+                Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+            End Sub, failures)
+        Using c = choose("1001"), w = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_Warenkatalog_Anderung)(
+            Sub(f)
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "abgvEinhPreise")
+                gv.SetRowCellValue(0, "EINKAUF_WERT", 5D)
+                Using c2 = choose("1002")
+                    Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAuswahlFields").PerformClick()
+                End Using
+                kept = gv.GetRowCellValue(0, "EINKAUF_WERT")
+            End Sub, failures), form As New CalneRio.F_Warenkatalog_Anderung
+            form.Run("1")
+        End Using
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.Equal(DBNull.Value, kept)
+    End Sub
+
 End Class
