@@ -13,9 +13,9 @@ Public Class F_Selection_SelForm
     Public boolStateImageDC As Boolean = False
     ''' <summary>
     ''' identify must be "Operator", "FieldChooser" or "Value"; any other value leaves the list
-    ''' empty and returns nothing.
+    ''' empty and returns nothing. tvTag is the navigation node whose fields FieldChooser lists.
     ''' </summary>
-    Sub New(ByVal identify As String, ByVal f_ch As String, ByVal operat As String, ByVal val As String)
+    Sub New(ByVal identify As String, ByVal f_ch As String, ByVal operat As String, ByVal val As String, Optional ByVal tvTag As String = "")
 
         'This call is required by designer
         InitializeComponent()
@@ -25,6 +25,7 @@ Public Class F_Selection_SelForm
         strOperator = operat
         strFieldChooser = f_ch
         strValue = val
+        _tvTag = tvTag
     End Sub
 
     Private Sub F_Selection_SelForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load

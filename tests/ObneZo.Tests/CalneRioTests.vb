@@ -368,4 +368,15 @@ Public Class CalneRioTests
         Assert.Equal(ok, F_A_T_ACL_NEW.IsCentralACL(code))
     End Sub
 
+    <Fact>
+    Public Sub F_Selection_SelForm_FieldChooser_ListsTheFieldsOfItsNode()
+        C_Data.ExecuteSQL("INSERT INTO GEO_TYP_OBJECT_TABLE (TABLE_NAME_LOGIC, TABLE_NAME_PHYSICAL) VALUES (N'Brunnen', N'BRUNNEN')")
+        C_Data.ExecuteSQL("INSERT INTO GEO_TYP_OBJECT_FIELD (FIELD_NAME_LOGIC, ID_GEO_TYP_OBJECT_TABLE, IST_SYSTEM) VALUES (N'Tiefe', 1, 0)")
+        Using f As New F_Selection_SelForm("FieldChooser", "", "", "", "FREIOBJEKTE_BRUNNEN")
+            f.Show()
+            Dim lv = CType(f.Controls.Find("lvSelection", True)(0), Windows.Forms.ListView)
+            Assert.Equal("Tiefe", String.Join("|", lv.Items.Cast(Of Windows.Forms.ListViewItem)().Select(Function(i) i.Text)))
+        End Using
+    End Sub
+
 End Class
