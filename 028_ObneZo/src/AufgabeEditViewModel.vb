@@ -1,4 +1,4 @@
-Imports DevExpress.Mvvm
+﻿Imports DevExpress.Mvvm
 Imports DevExpress.Mvvm.DataAnnotations
 Imports DevExpress.Mvvm.POCO
 Imports CalneRio
@@ -56,10 +56,10 @@ Public Class AufgabeEditViewModel
     End Property
 
     Public Sub ReloadData(data As AufgabeItem)
-        ' Runs before Item is replaced, so the user list follows the IsPrivate state of the
-        ' previous Item. When no Item exists yet, that state is True.
-        RefreshUsers()
+        ' Runs after Item is replaced, so the user list follows the IsPrivate state of the
+        ' loaded Item.
         Item = data.Clone
+        RefreshUsers()
     End Sub
 
     Public Overridable Property Users As IList(Of T_TableItemBase)

@@ -457,6 +457,21 @@ Public Class AiTaskTests
     End Sub
 
     <Fact>
+    Public Sub TaskEdit_ATaskOfAnotherUser_OffersItsAssignee()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, NAME, UNZULASSIG, ID_ACL_ZENTRALE) VALUES (N'FOE', N'Förster', 0, 1)")
+        Dim idUser2 = CInt(DorlaVex.C_Data.Table("SELECT ID FROM USERS WHERE KURZ = N'FOE'").Rows(0)(0))
+        Dim offered As Integer() = Nothing
+        ' The edit dialog's first load: a task user 1 made for the other user.
+        OnForm(Of Global.ObneZo.F_AufgabeEdit)(Sub()
+                                                   Using f As New Global.ObneZo.F_AufgabeEdit()
+                                                       f.Run(New CalneRio.AufgabeItem With {.Id = 7, .Title = "Polter 7 rücken", .UserID = 1, .UserAufgabeID = idUser2})
+                                                   End Using
+                                               End Sub,
+            Sub(m) offered = CType(m("mvvmContext"), DevExpress.Utils.MVVM.MVVMContext).GetViewModel(Of Global.ObneZo.AufgabeEditViewModel)().Users.Select(Function(u) u.ID).ToArray())
+        Assert.Contains(idUser2, offered)
+    End Sub
+
+    <Fact>
     Public Sub TaskList_Neu_ATitleTypedAndSaved_IsListed()
         ' Without the messenger (DEMO_MESSANGER unset) the main window's task item opens the task list; its Neu opens the editor
         ' of a new, empty task; the title typed makes Save possible, and Back returns to the list, which shows the task.
