@@ -156,9 +156,9 @@ Friend Class AppMgr
 
         Dim LastVersion As String = C_Reinstall.ReadLastVersion
         Dim AssemblyVersion As String = System.Reflection.Assembly.GetExecutingAssembly().GetName.Version.ToString
-        Dim NewVersionInstalled = Replace(AssemblyVersion, ".", "") > Replace(LastVersion, ".", "")
+        Dim NewVersionInstalled = New Version(AssemblyVersion) > New Version(LastVersion)
 
-        If Replace(LastVersion, ".", "") > Replace(AssemblyVersion, ".", "") Then
+        If New Version(LastVersion) > New Version(AssemblyVersion) Then
 
             C_MssgBox.Meldung("FE-GL-81{" & LastVersion & "}{" & AssemblyVersion & "}", ucMssgBoxTyp.Error, "", "")
             Dim objNewVersion As New C_Upgrade

@@ -12,14 +12,14 @@ Public Class C_Upgrade
     Private Property upgradeFromFTP As Boolean
     Private Property autoUpgradVersion As Boolean
     Private Property adminUserID As Integer
-    Private Property appVersionNumber As Integer
+    Private Property appVersionNumber As Version
 
     Public Sub New()
         autoUpgradVersion = C_Optionen.GetNumber("UPGRADE_VERSION") = 1
         upgradePath = C_Optionen.GetText("UPGRADE_PATH")
         adminUserID = C_Optionen.GetNumber("UPGRADE_USERS_ID")
 
-        appVersionNumber = CInt(Replace(System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString, ".", ""))
+        appVersionNumber = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version
 
         Dim ta As DataTable = C_Data.Table("SELECT ID FROM EINST_FTP WHERE ID_USERS IS NULL AND UNZULASSIG = 0 AND PROPERTY_NAME ='UPGRADE_VERSION'")
         upgradeFromFTP = ta.Rows.Count > 0
@@ -63,7 +63,7 @@ Public Class C_Upgrade
         If upgradeFile = "" Then Return False
 
         Dim strVersionNummber As String = Path.GetFileNameWithoutExtension(upgradeFile)
-        strVersionNummber = Replace(Right(strVersionNummber, 7), "_", ".")
+        strVersionNummber = Replace(Mid(strVersionNummber, InStrRev(strVersionNummber, "ObneZo_") + 7), "_", ".")
 
         Dim bolYes As Boolean = C_MssgBox.Meldung($"SI-G1-11{{[{strVersionNummber}]}}", ucMssgBoxTyp.JaNein, "", "") = MsgBoxResult.Yes
         If bolYes = True Then
@@ -179,14 +179,14 @@ Public Class C_Upgrade
         Dim di As New DirectoryInfo(upgradePath)
         Dim dirInfo() As FileInfo = di.GetFiles("ObneZo*.zip")
 
-        Dim l As List(Of MyList) = New List(Of MyList)
-        Dim version As Integer
+        Dim l As List(Of Tuple(Of Version, MyList)) = New List(Of Tuple(Of Version, MyList))
+        Dim version As Version
 
         For i As Integer = 0 To dirInfo.Length - 1
-            version = 0
+            version = Nothing
             If IsInstaltionPackage(dirInfo(i).Name, version) Then
                 If version > appVersionNumber Then
-                    l.Add(New MyList(dirInfo(i).FullName, version, dirInfo(i).Name))
+                    l.Add(Tuple.Create(version, New MyList(dirInfo(i).FullName, 0, dirInfo(i).Name)))
                 End If
             End If
         Next
@@ -194,13 +194,13 @@ Public Class C_Upgrade
         If l.Count = 0 Then Return ""
 
 
-        l = l.OrderByDescending(Function(o) o.ID).ToList()
-        Dim strNewVersionFile As String = Path.Combine(C_SharedData.WindowsTempPath, l(0).Tag)
+        l = l.OrderByDescending(Function(o) o.Item1).ToList()
+        Dim strNewVersionFile As String = Path.Combine(C_SharedData.WindowsTempPath, l(0).Item2.Tag)
         If bolOnlyCheck Then Return strNewVersionFile
 
         Try
             If File.Exists(strNewVersionFile) Then File.Delete(strNewVersionFile)
-            File.Copy(l(0).Name, strNewVersionFile)
+            File.Copy(l(0).Item2.Name, strNewVersionFile)
         Catch e As Exception
             ShowMsgError($"Installationspaket [{strNewVersionFile}]:{vbCrLf}{e.Message}")
             Return ""
@@ -219,25 +219,25 @@ Public Class C_Upgrade
         Dim ftpList As New List(Of FtpDirectoryEntry)
         ftpList = ftp.ListDirectory()
 
-        Dim r As List(Of MyList) = New List(Of MyList)
-        Dim version As Integer
+        Dim r As List(Of Tuple(Of Version, MyList)) = New List(Of Tuple(Of Version, MyList))
+        Dim version As Version
 
         For i As Integer = 0 To ftpList.Count - 1
             If ftpList(i).IsDirectory = True Then Continue For
             If New FileInfo(ftpList(i).Name).Extension.Equals(".zip", StringComparison.CurrentCultureIgnoreCase) = False Then Continue For
 
-            version = 0
+            version = Nothing
             If IsInstaltionPackage(ftpList(i).Name, version) Then
                 If version > appVersionNumber Then
-                    r.Add(New MyList(ftpList(i).Name, version))
+                    r.Add(Tuple.Create(version, New MyList(ftpList(i).Name, 0)))
                 End If
             End If
         Next
 
         If r.Count = 0 Then Return ""
 
-        r = r.OrderByDescending(Function(o) o.ID).ToList()
-        Dim strNewVersionFile As String = Path.Combine(C_SharedData.WindowsTempPath, r(0).Name)
+        r = r.OrderByDescending(Function(o) o.Item1).ToList()
+        Dim strNewVersionFile As String = Path.Combine(C_SharedData.WindowsTempPath, r(0).Item2.Name)
         If bolOnlyCheck Then Return strNewVersionFile
 
         Try
@@ -247,7 +247,7 @@ Public Class C_Upgrade
             Return ""
         End Try
 
-        If ftp.DownloadFiles(C_SharedData.WindowsTempPath, {r(0).Name}) = False Then
+        If ftp.DownloadFiles(C_SharedData.WindowsTempPath, {r(0).Item2.Name}) = False Then
             ShowMsgError(ftp.ErrorFTP)
             Return ""
         End If
@@ -256,14 +256,14 @@ Public Class C_Upgrade
 
     End Function
 
-    Private Shared Function IsInstaltionPackage(pFileName As String, ByRef pVersionByRef As Integer) As Boolean
+    Private Shared Function IsInstaltionPackage(pFileName As String, ByRef pVersionByRef As Version) As Boolean
         ' ObneZo_1_4_4_7.zip
         Dim strPattern As String = $"ObneZo_(\d+)_(\d+)_(\d+)_(\d+)\.zip"
-        pVersionByRef = 0
+        pVersionByRef = Nothing
 
         Dim match As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(pFileName, strPattern)
         If match.Success Then
-            pVersionByRef = CInt("0" & Trim(match.Groups(1).Value) & Trim(match.Groups(2).Value) & Trim(match.Groups(3).Value) & Trim(match.Groups(4).Value))
+            pVersionByRef = New Version(CInt(match.Groups(1).Value), CInt(match.Groups(2).Value), CInt(match.Groups(3).Value), CInt(match.Groups(4).Value))
             Return True
         End If
 

@@ -149,4 +149,18 @@ Public Class ObneZoMainWindowTests
         Assert.True(File.Exists(Path.Combine(exchange, "Import", "Done", Path.GetFileName(strOut))))
     End Sub
 
+    <Fact>
+    Public Sub Upgrade_OffersTheNewestPackage()
+        ' The upgrade folder holds the packages of versions 0.2.0.0 and 0.1.10.0; the newest is offered.
+        Dim upgrade As String = Path.Combine(_dir, "upgrade")
+        Directory.CreateDirectory(upgrade)
+        File.WriteAllText(Path.Combine(upgrade, "ObneZo_0_2_0_0.zip"), "")
+        File.WriteAllText(Path.Combine(upgrade, "ObneZo_0_1_10_0.zip"), "")
+        LanviVo.C_Optionen.SetNumber("UPGRADE_VERSION", 1)
+        LanviVo.C_Optionen.SetText("UPGRADE_PATH", upgrade)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MELDUNGEN (NUMMER, TEXT) VALUES (N'SI-G1-11', N'Version {0} installieren?')")
+        Assert.True(New Global.ObneZo.C_Upgrade().CheckNewVersion(False))
+        Assert.Contains("Version [0.2.0.0] installieren?", Messages())
+    End Sub
+
 End Class
