@@ -107,8 +107,9 @@ Partial Public Class F_BRIRIVO_BM
 
         rpgAktionen.Visible = (xtcTransAuft.SelectedTabPage.Name = xtpAbfrachtungsMeldung.Name Or xtcTransAuft.SelectedTabPage.Name = xtpFreidaten.Name Or xtcTransAuft.SelectedTabPage.Name = xtpZert.Name Or xtcTransAuft.SelectedTabPage.Name = xtpUnterschrift.Name)
         rpgSpecialAktionen.Visible = (xtcTransAuft.SelectedTabPage.Name = xtpAbfrachtungsMeldung.Name Or xtcTransAuft.SelectedTabPage.Name = xtpBilder.Name)
-        ' Save, Save-and-close and Cancel are visible only on the signature tab.
-        bbiSpeichern.Visibility = If(xtcTransAuft.SelectedTabPage.Name = xtpUnterschrift.Name, DevExpress.XtraBars.BarItemVisibility.Always, DevExpress.XtraBars.BarItemVisibility.Never)
+        ' Save, Save-and-close and Cancel are hidden only on the signature tab, whose editing the
+        ' signature control handles.
+        bbiSpeichern.Visibility = If(xtcTransAuft.SelectedTabPage.Name = xtpUnterschrift.Name, DevExpress.XtraBars.BarItemVisibility.Never, DevExpress.XtraBars.BarItemVisibility.Always)
         bbiSpeichernClose.Visibility = bbiSpeichern.Visibility
         bbiAbbrechen.Visibility = bbiSpeichern.Visibility
 

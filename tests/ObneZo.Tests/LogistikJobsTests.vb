@@ -151,6 +151,19 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub WoodReadyNotice_EditedOnTheHeader_OffersSaveAndCancel()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, GUID) VALUES (N'BM-001', 50, 0, N'SIN-1')")
+        Dim shown As String = ""
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 1,
+            Sub(f)
+                Click(f, "bbiBearbeiten")
+                shown = String.Join("|", {"bbiSpeichern", "bbiSpeichernClose", "bbiAbbrechen"}.Select(Function(n) CType(M(f, n), DevExpress.XtraBars.BarItem).Visibility.ToString))
+                Click(f, "bbiAbbrechen")
+            End Sub)
+        Assert.Equal("Always|Always|Always", shown)
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNoticeTemplate_Saved_ThenANoticeMadeFromIt()
         NumberFormat("LOGBER", "BM-XXX")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
