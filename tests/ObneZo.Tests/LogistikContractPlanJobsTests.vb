@@ -99,6 +99,23 @@ Public Class LogistikContractPlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransportPlan_AnOrderOfALine_CountsOnceInTheLinesTransportSum()
+        ACustomersContract()
+        ' A second line of K-1 (1), and a sent order of 25 fm on line 1.
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO VERTRAG_MENGEN (ID_VERTRAG, ORDNUNG, BEZEICHNUNG, MENGE, ID_T_ME, SELEKTION_NG) VALUES (1, 2, N'Kiefer', 20, 1, N'57|8|KI')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO TRANSPORTAUFTRAG (NUMMER, ID_VERTRAG_MENGE, MENGE) VALUES (N'TA-001', 1, 25)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_FILE (ID_TRANSPORTAUFTRAG) VALUES (1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO JALVEVIA_TRANSPORT_ORDER (ID_JALVEVIA_FILE, ID_T_JALVEVIA_STATUS) VALUES (1, N'10')")
+        Dim sum As Object = Nothing
+        OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
+            Sub(p)
+                Dim gv = CType(LogistikJobsTests.M(p, "bgvPlan"), DevExpress.XtraGrid.Views.BandedGrid.BandedGridView)
+                sum = gv.GetRowCellValue(gv.LocateByValue("ID", 1), "SUM_MENGE_TA")
+            End Sub)
+        Assert.Equal(25D, CDec(sum))
+    End Sub
+
+    <Fact>
     Public Sub PlanAutoAssistant_MakesTransportOrdersOfThePlannedLoads_RefusedWithNoLoadPlanned()
         ACustomersContract()
         OnRibbonDialog(Of Global.ObneZo.F_BRIRIVO_TA_Plan)("bbiTAPlanAusRech",
