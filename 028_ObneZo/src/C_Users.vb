@@ -107,10 +107,11 @@ Public Class C_Users
         End If
         Return rValue
     End Function
-    Public Shared Function CopyUsersModels(pFrmParent As System.Windows.Forms.Form, pID_USER_Target As Integer) As Boolean
+    Public Shared Function CopyUsersModels(pFrmParent As System.Windows.Forms.Form, pID_USER_Target As Integer, Optional pID_USER_Source As Integer = 0) As Boolean
         Dim rValue As Boolean
         Dim idUserSource As Integer
-        idUserSource = ChooseUser(pFrmParent, pID_USER_Target)
+        ' A source the caller already chose is copied from; otherwise the user is asked for one.
+        idUserSource = If(pID_USER_Source <> 0, pID_USER_Source, ChooseUser(pFrmParent, pID_USER_Target))
         If idUserSource = 0 Then
             rValue = False
         Else

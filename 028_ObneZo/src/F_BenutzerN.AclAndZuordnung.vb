@@ -569,7 +569,7 @@ Partial Public Class F_BenutzerN
             If C_MssgBox.Meldung("SI-G1-10", ucMssgBoxTyp.YesNo, "", "") <> MsgBoxResult.Yes Then Exit Sub
         End If
 
-        If C_Users.CopyUsersModels(Me, Me.pIdUsers) Then
+        If C_Users.CopyUsersModels(Me, Me.pIdUsers, CInt(IdUsersSource)) Then
             RefreshBenutzer()
             Load_tlacl()
         End If

@@ -195,6 +195,31 @@ Public Class MessageUserTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub User_ModelsCopied_FromTheSourceUserPicked()
+        ' Users QUE (2) and AND (3), each with a list view of its own; user 1's form copies the models of QUE, picked in the
+        ' user list. A list offered after that is answered with AND.
+        JaldeRio.C_ObneZoGenDLL.SetConnectionString = _connStr ' as AppMgr does (the node's list generator)
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO USERS (KURZ, LANG) VALUES (N'QUE', N'Quelle'), (N'AND', N'Andere')")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO MODELS (NAME, MODEL, RELATION, ID_USERS, STANDART, GLOBAL_MODEL) VALUES (N'Nord', N'q', N'VIEW_ADR', 2, 0, 0), (N'Sued', N'a', N'VIEW_ADR', 3, 0, 0)")
+        Dim picks As New Queue(Of Integer)({2, 3}), seen As New HashSet(Of Form)
+        Dim pick As New Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim h = Application.OpenForms.OfType(Of ObraBex.GridHelp).FirstOrDefault(Function(o) o.Visible AndAlso Not seen.Contains(o))
+                                  If h Is Nothing OrElse picks.Count = 0 Then Exit Sub
+                                  seen.Add(h)
+                                  Dim g = DirectCast(Member(h, "gvHelp"), DevExpress.XtraGrid.Views.Grid.GridView), id = picks.Dequeue()
+                                  g.ClearSelection()
+                                  g.SelectRow(Enumerable.Range(0, g.DataRowCount).Single(Function(r) CInt(g.GetDataRow(r)(0)) = id))
+                                  h.DialogResult = DialogResult.OK
+                              End Sub
+        pick.Start()
+        OnForm(Of Global.ObneZo.F_BenutzerN)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "PERSRECHTE", 1, False),
+            Sub(f, m) DirectCast(m("bbiModeleZuordnung"), DevExpress.XtraBars.BarButtonItem).PerformClick())
+        pick.Dispose()
+        Assert.Equal({"Nord"}, DorlaVex.C_Data.Table("SELECT NAME FROM MODELS WHERE ID_USERS = 1").Rows.Cast(Of System.Data.DataRow)().Select(Function(r) r(0).ToString()).ToArray())
+    End Sub
+
     Private Shared Function FindNode(nodes As DevExpress.XtraTreeList.Nodes.TreeListNodes, tag As String) As DevExpress.XtraTreeList.Nodes.TreeListNode
         For Each n As DevExpress.XtraTreeList.Nodes.TreeListNode In nodes
             If CStr(n.Tag) = tag Then Return n
