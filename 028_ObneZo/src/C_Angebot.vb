@@ -174,10 +174,6 @@ Partial Public Class C_Angebot
             bolGrouping = (ar(1).ToString = "1")
         End If
 
-        If Not IsNothing(ar(2)) Then
-            NumberOfGroups = CInt("0" & ar(2).ToString)
-        End If
-
         ExecuteSQL("UPDATE ANGEBOT_KOPF SET " &
                    "CONFIG_HOLZ = '" & strID & "|" & IIf(bolGrouping, 1, 0) & "|" & NumberOfGroups & "' " &
                    "WHERE ID = " & ID_ANGEBOT_KOPF)

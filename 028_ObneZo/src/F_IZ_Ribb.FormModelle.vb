@@ -108,14 +108,12 @@ Partial Public Class F_IZ_Ribb
                         strCol = strCol & IIf(strCol = "", "", ";") & arrInteger.Item(I)
                     Next I
                     arrConfig = rec.Rows(0).Item("CONFIG_HOLZ").ToString.Split("|")
-                    ' This guarantees that indexes 1 and 2 exist. Missing fields become Nothing,
-                    ' so the defaults set above are kept.
+                    ' This guarantees that indexes 1 and 2 exist. A missing flag becomes Nothing,
+                    ' so the default set above is kept. The subtotal is the one picked here.
                     ReDim Preserve arrConfig(2) 'auf die ersten 2 variablen aufmerksam machen (Kopfkalkulation, datum automatisch verschieben)
 
                     If IsNothing(arrConfig(1)) = False Then boolKalk = (arrConfig(1).ToString = "1")
-                    ' Prefixing "0" makes an empty stored field read as 0.
-                    If IsNothing(arrConfig(2)) = False Then IntTageAdd = CInt("0" & arrConfig(2).ToString)
-                    ' Written as "columns|flag|days", e.g. "3;7;158|1|2".
+                    ' Written as "columns|flag|subtotal", e.g. "3;7;158|1|2".
                     C_Data.ExecuteSQL("UPDATE AUFTRAG_KOPF SET CONFIG_HOLZ = '" & strCol & "|" & IIf(boolKalk, 1, 0) & "|" & IntTageAdd & "' WHERE ID = " & UpdFieldValue)
                     rec = Nothing
                 Else  'Rechnung

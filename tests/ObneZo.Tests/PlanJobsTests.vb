@@ -187,6 +187,15 @@ Public Class PlanJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Auftrag_TimberSelection_ASubtotalPicked_IsSavedOnClose()
+        Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG, ZEITERFASSUNG, CONFIG_HOLZ) VALUES (N'A-1', N'Pflege', 1, 1, 1, N'10;56|1|0')")
+        ' The order's timber selection, as its Holz item opens it: the subtotal after the first column picked, then closed.
+        InForm(Of Global.ObneZo.F_IZ_Ribb)(Sub() Call New Global.ObneZo.F_IZ_Ribb().RunMDI("AUFTRAG_HDS", 1, False, ""),
+                                           Sub(f) CType(M(f, "bsiZwischenSumme"), DevExpress.XtraBars.BarSubItem).ItemLinks(0).Item.PerformClick())
+        Assert.EndsWith("|1|1", DorlaVex.C_Data.Table("SELECT CONFIG_HOLZ FROM AUFTRAG_KOPF").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub F_Auftrag_NumberOfAnotherOrder_IsRefused()
         Sql("INSERT INTO AUFTRAG_KOPF (NUMMER, NAME) VALUES (N'A-7', N'alt')")
         InNewOrder(1, Sub(f)
