@@ -76,7 +76,7 @@ Public Class F_KleinKunde
                                        {"PLZ", ucKK.uctPLZ}, _
                                        {"ORT", ucKK.uctORT}, _
                                        {"TELEFON", ucKK.uctTelefon}, _
-                                       {"TELEFAX", ucKK.uctTelefon}, _
+                                       {"TELEFAX", ucKK.uctTelefax}, _
                                        {"ID_T_NATIONEN", ucKK.uchNationen}, _
                                        {"UID_NUMMER", ucKK.uctUID_Nr} _
                                       })
@@ -121,7 +121,7 @@ Public Class F_KleinKunde
         ucKK.uctPLZ.Value = ADRESSE.Rows(0).Item("PLZ").ToString
         ucKK.uctORT.Value = ADRESSE.Rows(0).Item("ORT").ToString
         ucKK.uctTelefon.Value = ADRESSE.Rows(0).Item("TELEFON").ToString
-        ucKK.uctTelefon.Value = ADRESSE.Rows(0).Item("TELEFAX").ToString
+        ucKK.uctTelefax.Value = ADRESSE.Rows(0).Item("TELEFAX").ToString
         ucKK.uchNationen.ValueID = ADRESSE.Rows(0).Item("ID_T_NATIONEN").ToString
         ucKK.uchNationen.Value = ADRESSE.Rows(0).Item("KURZ_NATIO").ToString
         ucKK.uchNationen.ValueLong = ADRESSE.Rows(0).Item("NATIONENLANG").ToString

@@ -275,6 +275,23 @@ Public Class SalesJobsTests
     End Sub
 
     <Fact>
+    Public Sub SmallCustomer_EditedAndSaved_KeepsItsPhoneAndFax()
+        Sql("INSERT INTO T_NATIONEN (KURZ_NATIO, LANG, LDNR) VALUES (N'A', N'Österreich', 1)",
+            "INSERT INTO KLEINKUNDE (NAME, PLZ, ORT, ID_T_NATIONEN, TELEFON, TELEFAX) VALUES (N'Muster', N'4020', N'Linz', 1, N'0732 111', N'0732 222')")
+        Dim failure As New List(Of Exception)
+        Using tk = LogistikAssistantDeleteJobsTests.OnDialog(Of Global.ObneZo.F_KleinKunde)(
+            Sub(d)
+                LogistikJobsTests.Click(d, "bbiBearbeiten")
+                LogistikJobsTests.Click(d, "bbiSpeichern")
+            End Sub, failure)
+            Dim id As Integer = 1
+            Call New Global.ObneZo.F_KleinKunde().Run(False, id)
+        End Using
+        Assert.Empty(failure)
+        Assert.Equal("0732 111|0732 222", String.Join("|", DorlaVex.C_Data.Table("SELECT TELEFON, TELEFAX FROM KLEINKUNDE").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
     Public Sub Receipt_CostLine_Saved_ThenTheReceiptDeleted()
         Sql("INSERT INTO EINST_NR (MODUL, MANUELL, STANDART) VALUES (N'BELEG', 1, 1)",
             "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG) VALUES (N'A-1', N'Zaun setzen', 1, 1)")
