@@ -27,13 +27,13 @@ Partial Public Class F_RechJournal
             uctStrasse.Value = dtb.Rows(0).Item("STRASSE").ToString
             uctPLZ.Value = dtb.Rows(0).Item("PLZ").ToString
             uctORT.Value = dtb.Rows(0).Item("ORT").ToString
-            uctTelefax.Value = dtb.Rows(0).Item("TELEFON").ToString
+            uctTelefon.Value = dtb.Rows(0).Item("TELEFON").ToString
             uctTelefax.Value = dtb.Rows(0).Item("TELEFAX").ToString
         Else
             uctStrasse.Value = ""
             uctPLZ.Value = ""
             uctORT.Value = ""
-            uctTelefax.Value = ""
+            uctTelefon.Value = ""
             uctTelefax.Value = ""
         End If
         dtb = Nothing

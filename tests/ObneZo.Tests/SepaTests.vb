@@ -119,4 +119,19 @@ Public Class SepaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RechJournal_TheClientsPhoneAndFaxAreShown()
+        LanviVo.C_SharedData.ID_User = 1 : LanviVo.C_SharedData.ID_ACL = 1
+        Dim mandant = NewId("INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, FIRMA, TELEFON, TELEFAX) VALUES (N'1', N'FORST', N'Forstbetrieb Nord', N'0732 111', N'0732 222')")
+        DorlaVex.C_Data.ExecuteSQL("UPDATE ACL SET ID_ADR = " & mandant & " WHERE ID = 1")
+        Global.ObneZo.c_mdiRun.RunF_RJ(False)
+        Dim f = Application.OpenForms.OfType(Of Global.ObneZo.F_RechJournal)().Single()
+        Try
+            Dim m As Func(Of String, Object) = Function(n) GetType(Global.ObneZo.F_RechJournal).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            Assert.Equal("0732 111|0732 222", m("uctTelefon").Value & "|" & m("uctTelefax").Value)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
