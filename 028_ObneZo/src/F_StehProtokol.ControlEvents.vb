@@ -317,7 +317,7 @@ Partial Public Class F_StehProtokol
         SQL = "SELECT T_KLR_BETRIEBSNR.ID, T_KLR_BETRIEBSNR.NUMMER,T_KLR_BETRIEBSNR.LANG" _
             & " FROM T_KLR_BETRIEBSNR" _
             & " WHERE T_KLR_BETRIEBSNR.UNZULASSIG = 0 AND (T_KLR_BETRIEBSNR.ID_ACL IS NULL OR " _
-            & Mid(C_Selection.ACL("T_KLR_BETRIEBSNR", CInt(uchACLorg.ValueID)), 6) & ")" _
+            & Mid(C_Selection.ACL("T_KLR_BETRIEBSNR", If(uchACLorg.ValueID = "", ID_ACL, uchACLorg.ValueID)), 6) & ")" _
             & " ORDER BY T_KLR_BETRIEBSNR.LDNR"
 
         uchSQL(uchBetriebsNr, SQL)
@@ -331,7 +331,7 @@ Partial Public Class F_StehProtokol
             SQL = "SELECT OBRINO_KOPF.ID , OBRINO_KOPF.NAME KURZ,OBRINO_KOPF.BEMERKUNG LANG " _
                 & " FROM OBRINO_KOPF " _
                 & " left join T_OBRINO_MASSNAHMEN on T_OBRINO_MASSNAHMEN.ID = OBRINO_KOPF.ID_T_OBRINO_MASSNAHMEN" _
-                & " WHERE OBRINO_KOPF.DATUM_FREIGABE IS NOT NULL " & C_Selection.ACL("OBRINO_KOPF", CInt(uchACLorg.ValueID)) _
+                & " WHERE OBRINO_KOPF.DATUM_FREIGABE IS NOT NULL " & C_Selection.ACL("OBRINO_KOPF", If(uchACLorg.ValueID = "", ID_ACL, uchACLorg.ValueID)) _
                 & " ORDER BY T_OBRINO_MASSNAHMEN.LANG, OBRINO_KOPF.NAME "
         Else
             SQL = "SELECT OBRINO_KOPF.ID , OBRINO_KOPF.NAME KURZ,OBRINO_KOPF.BEMERKUNG LANG " _
@@ -366,7 +366,7 @@ Partial Public Class F_StehProtokol
             SQL = "SELECT T_KLR_PROJEKT.ID, T_KLR_PROJEKT.NUMMER,T_KLR_PROJEKT.LANG" _
                 & " FROM T_KLR_PROJEKT" _
                 & " WHERE T_KLR_PROJEKT.UNZULASSIG = 0 AND (T_KLR_PROJEKT.ID_ACL IS NULL OR " _
-                & Mid(C_Selection.ACL("T_KLR_PROJEKT", CInt(uchACLorg.ValueID)), 6) & ")" _
+                & Mid(C_Selection.ACL("T_KLR_PROJEKT", If(uchACLorg.ValueID = "", ID_ACL, uchACLorg.ValueID)), 6) & ")" _
                 & " ORDER BY T_KLR_PROJEKT.LDNR"
         Else
             SQL = "Select T_KLR_PROJEKT.ID, " _
@@ -407,7 +407,7 @@ Partial Public Class F_StehProtokol
             Dim idAuftraggeber As Integer = CInt(dt.Rows(0)("ID_ADR_AUFTRAGGEBER"))
             Dim mdt2 As DataTable = C_Data.Table(Waldbesitzer_DatasourceSQL)
             If mdt2.Rows.Count = 0 Then Exit Sub
-            Dim rows = mdt2.AsEnumerable().Select(Function(r) r).Where(Function(r) r("ADR.ID").ToString = idAuftraggeber.ToString)
+            Dim rows = mdt2.AsEnumerable().Select(Function(r) r).Where(Function(r) r("ID").ToString = idAuftraggeber.ToString)
             'if result
             If Not rows.Any Then Exit Sub
             ' The owner is replaced only when the user answers Yes.

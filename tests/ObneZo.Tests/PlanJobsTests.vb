@@ -517,6 +517,39 @@ Public Class PlanJobsTests
         Assert.Equal(1, DorlaVex.C_Data.Table("SELECT ID FROM STEH_PROTOKOLL_KOPF").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub F_StehProtokol_WithoutOrganisation_OffersTheOperationNumbers()
+        Sql("INSERT INTO T_KLR_BETRIEBSNR (NUMMER, LANG, LDNR) VALUES (N'B1', N'Betrieb 1', 1)",
+            "INSERT INTO STEH_PROTOKOLL_KOPF (NUMMER) VALUES (N'S-1')")
+        Dim offered As Integer = -1
+        InForm(Of Global.ObneZo.F_StehProtokol)(Sub() Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "STEH", 1, False),
+                                                Sub(f)
+                                                    GetType(Global.ObneZo.F_StehProtokol).GetMethod("uchBetriebsNr_ValueDataSource", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                                                    offered = M(f, "uchBetriebsNr").ValueDataTable.Rows.Count
+                                                End Sub)
+        Assert.Equal(1, offered)
+    End Sub
+
+    <Fact>
+    Public Sub F_StehProtokol_OrderChosen_ItsClientBecomesTheOwner()
+        Sql("INSERT INTO T_KAT_ADRESS (KURZ, LANG, TYP, IST_WALDBESITZER) VALUES (N'WB', N'Waldbesitzer', N'WALDB', 1)",
+            "INSERT INTO ADR (NUMMER, KURZBEZEICHNUNG, NAME, UNZULASSIG) VALUES (N'10', N'Huber', N'Huber', 0)",
+            "INSERT INTO ADR_KAT (ID_ADR, ID_T_KAT_ADRESS) VALUES (1, 1)",
+            "INSERT INTO AUFTRAG_KOPF (NUMMER, NAME, ID_ACL, ID_ACL_ORG, ID_ADR_AUFTRAGGEBER) VALUES (N'A-1', N'Zaun', 1, 1, 1)")
+        Dim owner As String = ""
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", "Yes")
+        Try
+            InNewProtocol(Sub(f)
+                              M(f, "uchAuftragKopf").ValueID = "1"
+                              GetType(Global.ObneZo.F_StehProtokol).GetMethod("UchAuftragKopf_ValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                              owner = M(f, "uchWaldbesitzer").ValueID
+                          End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_ANSWER", Nothing)
+        End Try
+        Assert.Equal("1", owner)
+    End Sub
+
     ''' <summary>A timer that, once a selection list (ObraBex GridHelp) shows, picks its first row with OK.</summary>
     Friend Shared Function GridHelpFirstRowPicker() As Timer
         Dim pick As New Timer With {.Interval = 200}
