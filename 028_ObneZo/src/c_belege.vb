@@ -64,7 +64,7 @@ Public Class c_belege
 
         Dim bolBack As Boolean = False
 
-        If LanviVo.C_Lock.LockOn("ID_BELEGE_KOPF", SelID) Then
+        If LanviVo.C_Lock.LockOn("ID_BELEGE_KOPF", CInt("0" & DorlaVex.C_Data.Table("SELECT (SELECT ID_BELEGE_KOPF FROM BELEGE WHERE ID = @ID)", DorlaVex.C_Data.ParBindInt32("@ID", SelID)).Rows(0)(0).ToString)) Then
             Dim dt As DataTable = DorlaVex.C_Data.Table("SELECT  RECH_KOPF.NUMMER AS RK_NUMMER , RECH_KOPF.DATUM_RECH
                                         FROM BELEGE_KOPF
                                             LEFT JOIN BELEGE ON BELEGE.ID_BELEGE_KOPF = BELEGE_KOPF.ID

@@ -267,6 +267,14 @@ Public Class RechJobsTests
     End Sub
 
     <Fact>
+    Public Sub F_Belege_LineDeleted_TheLockIsOnItsOwnReceipt()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, BELEGART, ID_ACL) VALUES (N'B-1', N'1', 1), (N'B-2', N'1', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE (ID_BELEGE_KOPF, KOSTEN) VALUES (2, 80)")
+        Assert.True(Global.ObneZo.c_belege.deleteBelege(1, False))
+        Assert.Equal("2", String.Join("|", DorlaVex.C_Data.Table("SELECT ID_BELEGE_KOPF FROM LOCK_USERS WHERE ID_BELEGE_KOPF IS NOT NULL").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub F_Belege_Existing_WithoutTheInvalidFlag_Opens()
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO BELEGE_KOPF (NUMMER, BELEGART, RECHNUNG_BETRAG, ID_ACL, UNZULASSIG) VALUES (N'B-1', N'1', 80, 1, NULL)")
         Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(Nothing, "BELEGE", 1, False)
