@@ -300,6 +300,27 @@ Public Class HabEntryJobsTests
         Assert.Equal("True False", shown)
     End Sub
 
+    <Fact>
+    Public Sub TimberEntryForm_PileDelete_WithoutPiles_IsRefused()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)")
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(ZenroRaTests).TypeHandle) ' the piles' map control
+        Dim deleted As String = ""
+        Dim failure = InMain(Of Global.ObneZo.F_HAB)(Sub(main)
+                                                         Using fHab As New Global.ObneZo.F_HAB
+                                                             fHab.RunModal(1, False)
+                                                         End Using
+                                                     End Sub,
+                                                     Sub(f)
+                                                         Try ' what it throws is kept, so the list's window still closes
+                                                             deleted = Field(Of Object)(f, "ucTabPolter").OnActionDelete().ToString()
+                                                         Catch ex As Exception
+                                                             deleted = ex.GetBaseException().GetType().Name
+                                                         End Try
+                                                     End Sub)
+        If failure IsNot Nothing Then Throw New Exception("in the form", failure)
+        Assert.Equal("False", deleted)
+    End Sub
+
     ''' <summary>pRows, then list Hieb 1 with entry 1 (round timber, 12.5 fm), opened with the node's Bearbeiten; its header
     ''' page's invoice data item. Returns the entries its grid shows.</summary>
     Private Function InvoiceDataRowsOfTheList(ParamArray pRows() As String) As Integer
