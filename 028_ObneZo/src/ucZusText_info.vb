@@ -17,7 +17,7 @@ Public Class ucZusText_info
     Private ZusTextIndex As Integer
     Private strTable As String = ""
 
-    Public Sub Run(_ID_Kopf As Integer, _bolReadOnly As Boolean, _table As Integer, _ZusTextIndex As Integer)
+    Public Sub Run(_ID_Kopf As Integer, _bolReadOnly As Boolean, _table As String, _ZusTextIndex As Integer)
         ID_Kopf = _ID_Kopf
         ZusTextIndex = _ZusTextIndex
         strTable = _table

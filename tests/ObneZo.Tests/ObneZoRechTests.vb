@@ -54,4 +54,17 @@ Public Class ObneZoRechTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ZusTextInfo_ShowsTheInvoicesAdditionalText()
+        C_Data.ExecuteSQL("ALTER TABLE RECH_KOPF ADD ZUS_TEXT1 NVARCHAR(255) NULL") ' the plain additional text the block reads
+        Dim idRech = NewId("INSERT INTO RECH_KOPF (ID_ACL, ZUS_TEXT1) VALUES (1, 'Zahlbar sofort')")
+
+        Using uc As New Global.ObneZo.ucZusText_info()
+            uc.Run(idRech, True, "RECH_KOPF", 1)
+
+            Dim label = uc.GetType().GetProperty("lcZusText_Info", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(uc)
+            Assert.Equal("Zahlbar sofort", CType(label, DevExpress.XtraEditors.LabelControl).Text)
+        End Using
+    End Sub
+
 End Class
