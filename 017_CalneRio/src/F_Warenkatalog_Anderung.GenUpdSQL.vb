@@ -11,6 +11,8 @@ Partial Public Class F_Warenkatalog_Anderung
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Private Function GenUpdSQL() As ArrayList
+        ' A price still in its cell editor (a bar item takes no focus from the grid) is posted to its row first.
+        abgvEinhPreise.CloseEditor()
         Dim FromWhere, ACL As String
         FromWhere = "" : ACL = ""
         MidetorNGgen.C_Selection.MainFromWhere("WARENKATALOG", FromWhere, ACL, C_SharedData.ID_ACL)

@@ -400,4 +400,33 @@ Public Class SettingsNavigationCatalogueJobsTests
         Assert.Equal(DBNull.Value, kept)
     End Sub
 
+    <Fact>
+    Public Sub ProductsCatalogue_SerialChange_APurchasePriceStillInItsEditor_IsWritten()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_KAT_PREISE (KURZ, LANG, LDNR) VALUES (N'VK', N'Verkauf', 1)")
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO WARENKATALOG (NUMMER, LANG, IST_NETTO) VALUES (1, N'Brennholz', 1)")
+        Dim failures As New List(Of Exception)
+        Using c = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_ColumnSelect)(
+            Sub(d)
+                Dim uc = Field(Of Object)(d, "UcColumnSelect1"), tl = Field(Of DevExpress.XtraTreeList.TreeList)(uc, "tlFields")
+                Field(Of Button)(uc, "bRemoveAll").PerformClick()
+                tl.Selection.Clear()
+                tl.Selection.Add(tl.FindNodes(Function(n) CStr(n.Tag) = "GENCOL1001").Single())
+                Field(Of Button)(uc, "bAppendSelected").PerformClick()
+                Field(Of DevExpress.XtraBars.BarItem)(d, "bbiSpeichern").PerformClick()
+            End Sub, failures), w = LogistikAssistantDeleteJobsTests.OnDialog(Of CalneRio.F_Warenkatalog_Anderung)(
+            Sub(f)
+                ' The purchase value is typed into its cell, and the change runs while the cell's editor is still open.
+                Dim gv = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(f, "abgvEinhPreise")
+                gv.FocusedRowHandle = 0
+                gv.FocusedColumn = gv.Columns("EINKAUF_WERT")
+                gv.ShowEditor()
+                gv.ActiveEditor.EditValue = 5D
+                Field(Of DevExpress.XtraBars.BarItem)(f, "bbiAnderung").PerformClick()
+            End Sub, failures), form As New CalneRio.F_Warenkatalog_Anderung
+            form.Run("1")
+        End Using
+        Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures) & " messages: " & Messages())
+        Assert.Equal(5D, DorlaVex.C_Data.Table("SELECT PREIS_EINH_EINKAUF_NETTO FROM WARENKATALOG_PREISE WHERE ID_WARENKATALOG = 1 AND ID_T_KAT_PREISE = 1").Rows(0)(0))
+    End Sub
+
 End Class
