@@ -56,7 +56,8 @@ namespace DevExpress.XtraEditors.Mask.Design {
 
                 /// <summary>
                 /// Turns raw help topic names into hyperlink markup. It is called once per entry
-                /// through the cache in GetMaskManagerInfo, and again when merging.
+                /// through the cache in GetMaskManagerInfo, and on user entries when merging, so
+                /// values that are already markup are left as they are.
                 /// </summary>
                 internal MaskManagerInfo Prepare() {
                     Help = MakeLink(Help);
@@ -137,8 +138,9 @@ namespace DevExpress.XtraEditors.Mask.Design {
                     const string helpLinkPrefix = "https://docs.devexpress.com/WindowsForms/1498/controls-and-libraries/editors-and-simple-controls/common-editor-features-and-concepts/masks/mask-type-";
                     const string helpTopicId = "1498";
 
-                    // Empty values and full https URLs are passed through unchanged.
-                    if (string.IsNullOrEmpty(link) || link.StartsWith("https://"))
+                    // Empty values, full https URLs and finished link markup are passed through
+                    // unchanged.
+                    if (string.IsNullOrEmpty(link) || link.StartsWith("https://") || link.StartsWith("<href="))
                         return link;
 
                     // This also matches "date-time-offset", so the next test is never reached for

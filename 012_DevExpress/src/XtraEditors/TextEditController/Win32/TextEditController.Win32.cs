@@ -137,6 +137,11 @@ namespace DevExpress.XtraEditors.TextEditController.Win32 {
 			public sealed override int GetHashCode() { return HashCodeHelper.Calculate(this.fontHash, regularStyleForced ? ushort.MaxValue : 0); }
 		}
 		readonly WeakKey key;
+		/// <summary>
+		/// The regular-style copy that was measured in place of the key's font; held here so it
+		/// lives as long as the entry.
+		/// </summary>
+		readonly Font regularFont;
 		readonly TEXTMETRIC textMetrics;
 		[ThreadStatic]
 		static Dictionary<WeakKey, GDIFontMetrics> metricsCache;
@@ -147,11 +152,12 @@ namespace DevExpress.XtraEditors.TextEditController.Win32 {
 		static GDIFontMetrics emptyMetrics;
 		GDIFontMetrics(WeakKey key, Font font) {
 			this.key = key;
+			this.regularFont = font != key.GetFont() ? font : null;
 			this.textMetrics = TEXTMETRIC.GetTextMetrics(font);
 		}
 		public void Dispose() {
 			// Drops the font handle and this entry from the current thread's caches.
-			GDIFontHandle.Purge(key.GetFont());
+			GDIFontHandle.Purge(Font);
 			metricsCache?.Remove(key);
 			GC.SuppressFinalize(this);
 		}
@@ -166,16 +172,15 @@ namespace DevExpress.XtraEditors.TextEditController.Win32 {
 			var key = new WeakKey(font, forceRegularStyle);
 			if(!metricsCache.TryGetValue(key, out GDIFontMetrics fontMetrics)) {
 				// Metrics for a styled font with forced regular style are measured on a
-				// regular-style copy, and the entry is keyed on that copy.
+				// regular-style copy; the entry stays keyed on the caller's font.
 				if(forceRegularStyle && font.Style != FontStyle.Regular) {
 					font = new Font(font, forceRegularStyle ? FontStyle.Regular : font.Style);
-					key = new WeakKey(font, forceRegularStyle);
 				}
 				metricsCache.Add(key, fontMetrics = new GDIFontMetrics(key, font));
 			}
 			return fontMetrics;
 		}
-		public Font Font { get { return key.GetFont(); } }
+		public Font Font { get { return regularFont ?? key.GetFont(); } }
 		/// <summary>
 		/// Line height includes external leading. Example: tmHeight 16 plus tmExternalLeading 2
 		/// gives 18.
