@@ -108,11 +108,11 @@ Finish:
             End If
             ' CType rounds a fractional count, so 2.5 becomes 2.
             Dim lRow As Integer = CType(TreeCount, Integer)
-            ' Rows are picked by stored index 9 to 8+TreeCount, so a TreeCount of 3 reads indexes
-            ' 9, 10 and 11.
+            ' Rows are picked by their row number 10 to 9+TreeCount, so a TreeCount of 3 reads rows
+            ' 10, 11 and 12. A row that is not stored gives a line of empty cells.
             For colName As Integer = 9 To (8 + lRow)
-                Dim theRow = CType(theSheet, DocumentFormat.OpenXml.OpenXmlElement).ChildElements
-                Dim l As List(Of Cell) = theRow(colName).Elements(Of Cell)().ToList()
+                Dim theRow = theSheet.Elements(Of Row)().FirstOrDefault(Function(r) r.RowIndex.Value = colName + 1)
+                Dim l As List(Of Cell) = If(theRow Is Nothing, New List(Of Cell), theRow.Elements(Of Cell)().ToList())
                 Dim strLine As String = ""
                 Dim vCell As String = ""
                 ' Reading starts at the second stored cell, and since crange is never 0, each line

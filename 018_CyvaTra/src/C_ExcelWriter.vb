@@ -22,7 +22,7 @@ Partial Public Class C_ExcelWriter
     ''' <summary>
     ''' The class has two modes. AddSheet, AddRow and SaveSheet open and close the file on each
     ''' call. FileOpen through FileClose keep one document open in spreadSheet and write to its last
-    ''' worksheet part.
+    ''' worksheet part; AddSheet in between adds its sheet to that open document.
     ''' </summary>
     Private _filename As String
     Private _ExistsFirstSheet As Boolean
@@ -56,7 +56,7 @@ Partial Public Class C_ExcelWriter
         SheetName = Left(SheetName, 31)
 
         ' FileOpen also sets this flag, so AddSheet after FileOpen takes the Else branch and
-        ' appends to that file.
+        ' appends to the document that FileOpen holds open.
         If Not _ExistsFirstSheet Then
             _ExistsFirstSheet = True
 
@@ -244,10 +244,10 @@ Partial Public Class C_ExcelWriter
                 document.Dispose()
             End Using
         Else
-            ' Open an existing document for edit.
-            Using existingDocument As SpreadsheetDocument = SpreadsheetDocument.Open(_filename, True)
+            ' Open an existing document for edit, unless FileOpen holds it open already.
+            Using existingDocument As SpreadsheetDocument = If(spreadSheet Is Nothing, SpreadsheetDocument.Open(_filename, True), Nothing)
 
-                Dim workbookpart As WorkbookPart = existingDocument.WorkbookPart
+                Dim workbookpart As WorkbookPart = If(existingDocument, spreadSheet).WorkbookPart
                 Dim newWorksheetPart As WorksheetPart = workbookpart.AddNewPart(Of WorksheetPart)()
                 newWorksheetPart.Worksheet = New Worksheet(New SheetData())
 
@@ -904,6 +904,7 @@ Partial Public Class C_ExcelWriter
 
         workbook = Nothing
         spreadSheet.Dispose()
+        spreadSheet = Nothing
     End Sub
 
     ''' <summary>

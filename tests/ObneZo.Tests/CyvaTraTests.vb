@@ -94,6 +94,54 @@ Public Class CyvaTraTests
     End Sub
 
     <Fact>
+    Public Sub XlsxSheetAddedWhileTheFileIsOpenIsSavedWithIt()
+        Dim xlsx = TempFile(".xlsx")
+        Try
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("Polter")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("B2", 0UI, "Fichte")
+            writer.AddSheet("Summen")
+            writer.FileClose()
+
+            Using doc = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(xlsx, False)
+                Assert.Equal({"Polter", "Summen"}, doc.WorkbookPart.Workbook.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Sheet)().Select(Function(s) s.Name.Value).ToArray())
+            End Using
+            Assert.Equal("Fichte", CyvaTra.C_ExcelReader.GetCellValue(xlsx, "Polter", "B2"))
+        Finally
+            File.Delete(xlsx)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HarvesterSheetWithoutItsEmptyRowsIsExported()
+        Dim xlsx = TempFile(".xlsx")
+        Dim result = TempFile(".txt")
+        Try
+            ' Only rows 5, 7, 10 and 11 hold values, so the empty rows are not stored.
+            Dim writer As New CyvaTra.C_ExcelWriter(xlsx)
+            writer.AddSheet("Holzdaten")
+            writer.FileOpen("", xlsx)
+            writer.FileCell("V5", 0UI, "2")
+            writer.FileCell("C7", 0UI, "1")
+            writer.FileCell("U7", 0UI, "PRDra V1.x")
+            writer.FileCell("A10", 0UI, "1")
+            writer.FileCell("B10", 0UI, "Fichte")
+            writer.FileCell("A11", 0UI, "2")
+            writer.FileCell("B11", 0UI, "Tanne")
+            writer.FileClose()
+
+            CyvaTra.C_ExcelReader.GetSheetHarvester(xlsx, result)
+
+            Dim rest As New String(CChar(vbTab), 23)
+            Assert.Equal({vbTab & "Fichte" & rest, vbTab & "Tanne" & rest}, File.ReadAllLines(result))
+        Finally
+            File.Delete(xlsx)
+            File.Delete(result)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DocxContentGoesBeforeTheSectionProperties()
         Dim docx = TempFile(".docx")
         Dim msg As String = ""

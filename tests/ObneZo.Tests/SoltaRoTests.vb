@@ -180,4 +180,12 @@ Public Class SoltaRoTests
             Assert.Equal(New Date(2026, 5, 4, 10, 30, 0), Date.Parse(stored.ToString, Globalization.CultureInfo.InvariantCulture))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DateWithATwoDigitYear_IsReadInThisCentury()
+        ' The logistics DAL is Friend to its assembly.
+        Dim convert = GetType(C_LogistikDLL).Assembly.GetType("SoltaRo.DALLogistik.C_Data").GetMethod("ConvertDateValue")
+        Assert.Equal(New Date(2024, 3, 5, 8, 15, 0), convert.Invoke(Nothing, {"5.3.24 8:15"}))
+        Assert.Equal(New Date(2024, 3, 5, 8, 15, 0), convert.Invoke(Nothing, {"5.3.2024 8:15"}))
+    End Sub
 End Class

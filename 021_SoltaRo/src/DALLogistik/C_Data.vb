@@ -204,7 +204,7 @@ Friend Class C_Data
 
                         If (CDbl(arrayDay(0)) <= 31) And (CDbl(arrayDay(1)) <= 12) And (CDbl(arrayDay(2)) <= 2500) And
                            (CDbl(arrayTime(0)) <= 24) And (CDbl(arrayTime(1)) <= 60) And (CDbl(arrayTime(2)) <= 60) Then
-                            value = New Date(Right("0000" + arrayDay(2), 4), Right("00" + arrayDay(1), 2), Right("00" + arrayDay(0), 2), Right("00" + arrayTime(0), 2), Right("00" + arrayTime(1), 2), Right("00" + arrayTime(2), 2))
+                            value = New Date(Globalization.CultureInfo.CurrentCulture.Calendar.ToFourDigitYear(CInt(arrayDay(2))), Right("00" + arrayDay(1), 2), Right("00" + arrayDay(0), 2), Right("00" + arrayTime(0), 2), Right("00" + arrayTime(1), 2), Right("00" + arrayTime(2), 2))
                         End If
                     End If
                     ' If the parts are not numeric or exceed the limits, value is still the
@@ -303,7 +303,7 @@ Friend Class C_Data
     End Function
 
     Public Shared Function ParBindGUID(nameOfPar As String, value As String) As SqlParameter
-        Dim par As New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Dim par As New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, New Guid(value))
         Return par
     End Function
 

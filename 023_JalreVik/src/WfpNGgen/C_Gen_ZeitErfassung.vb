@@ -523,7 +523,7 @@ Public Class C_Gen_ZeitErfassung
             Case 167
                 StrColumn = "T_QUASATOR.WO_KURZ"
             Case 168
-                StrColumn = "T_QUASATOR.WO_KURZ"
+                StrColumn = "T_QUASATOR.WO_LANG"
             Case 169
                 StrColumn = "AUFTRAG_ACL_ORG.LANG"
 

@@ -314,7 +314,7 @@ Friend Class C_Data
     ''' <returns>SqlParam-Objekt</returns>
     ''' <remarks></remarks>
     Public Shared Function ParBindGUID(nameOfPar As String, [value] As String) As SqlParameter
-        Dim Par As New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Dim Par As New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, New Guid(value))
         Return Par
     End Function
 
