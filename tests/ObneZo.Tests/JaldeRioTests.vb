@@ -48,6 +48,13 @@ Public Class JaldeRioTests
         Assert.Equal("", C_PreviewConfig.getDataPreviewSectionSQL(42, "ADR", sec))
     End Sub
 
+    <Fact>
+    Public Sub DateWithATwoDigitYear_IsReadInThisCentury()
+        ' The generator DAL is Friend to its assembly.
+        Dim convert = GetType(C_ObneZoGenDLL).Assembly.GetType("JaldeRio.DALLgen.C_Data").GetMethod("ConvertDateValue")
+        Assert.Equal(New Date(2024, 3, 5, 8, 15, 0), convert.Invoke(Nothing, {"5.3.24 8:15"}))
+    End Sub
+
 End Class
 
 ''' <summary>

@@ -199,9 +199,9 @@ Friend Class C_Data
                 ' values like 31.02 or hour 24.
                 If (CDbl(arrD(0)) <= 31) And (CDbl(arrD(1)) <= 12) And (CDbl(arrD(2)) <= 2500) _
                   And (CDbl(arrT(0)) <= 24) And (CDbl(arrT(1)) <= 60) And (CDbl(arrT(2)) <= 60) Then
-                    ' Each part is padded and cut to a fixed width before conversion. A two-digit
-                    ' year stays literal, e.g. "5.3.24" gives year 24, not 2024.
-                    value = New Date(Right("0000" & arrD(2), 4), Right("00" & arrD(1), 2), Right("00" & arrD(0), 2), _
+                    ' The other parts are padded and cut to a fixed width before conversion. A two-digit
+                    ' year takes the calendar's century, e.g. "5.3.24" gives 2024.
+                    value = New Date(Globalization.CultureInfo.CurrentCulture.Calendar.ToFourDigitYear(CInt(arrD(2))), Right("00" & arrD(1), 2), Right("00" & arrD(0), 2), _
                                Right("00" & arrT(0), 2), Right("00" & arrT(1), 2), Right("00" & arrT(2), 2))
                 End If
             End If
@@ -294,7 +294,7 @@ Friend Class C_Data
     End Function
 
     Public Shared Function ParBindGUID(ByVal nameOfPar As String, ByVal value As String) As SqlParameter
-        Return New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, value)
+        Return New SqlParameter(nameOfPar, SqlDbType.UniqueIdentifier, 0, ParameterDirection.Input, True, 0, 0, nameOfPar, DataRowVersion.Current, New Guid(value))
     End Function
 End Class
 End Namespace
