@@ -732,6 +732,12 @@ Public Class C_LayoutmanagerXML
                     If TypeOf (c) Is XtraTab.XtraTabControl Then
                         info = New XtraTabStateInfo
                         CType(info, XtraTabStateInfo).HeaderOrientation = DirectCast(c, XtraTab.XtraTabControl).HeaderOrientation
+                    ElseIf TypeOf (c) Is DataGridView Then
+                        ' A standard grid keeps its column widths in index order, as loading reads them.
+                        info = New GridViewStateInfo
+                        For Each col As DataGridViewColumn In DirectCast(c, DataGridView).Columns
+                            CType(info, GridViewStateInfo).ColumnWidths.Add(col.Width)
+                        Next
                     Else
                         info = New ControlStateInfo
                     End If
@@ -845,9 +851,13 @@ Public Class C_LayoutmanagerXML
         Dim activeFilterConditionCount As Integer = gv.ActiveFilter.Count
         Dim activeFilterString As String = gv.ActiveFilterString
 
-        ' Runs once per active filter condition and consumes the filter string from the left. This
-        ' relies on conditions being joined by " And ". A column name not found in gv.Columns, or
-        ' a missing bracket or quote, throws here.
+        ' Only [Column] = 'text', [Column] = number and Contains([Column], 'text') conditions joined
+        ' by " And " are replayed, with text that holds no quote and no " And " (nor "=" or ")" in
+        ' Contains). Any other filter, such as [Qty] > 5 or an Or join, stays as the layout restored it.
+        Dim condition As String = "(\[[^\[\]=]+\] = ('((?! And )[^'])*'|-?\d+(\.\d+)?)|Contains\(\[[^\[\]=]+\], '((?! And )[^')=])*'\))"
+        If Not System.Text.RegularExpressions.Regex.IsMatch(activeFilterString, "^" & condition & "( And " & condition & ")*$") Then Exit Sub
+
+        ' Runs once per active filter condition and consumes the filter string from the left.
         For i As Integer = 0 To activeFilterConditionCount - 1
             If activeFilterString.Contains(" And ") Then
                 ' Worked example: for "[Name] = 'abc' And [Qty] = '5'" the first condition is

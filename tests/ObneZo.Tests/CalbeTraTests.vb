@@ -150,6 +150,14 @@ Public Class CalbeTraTests
     End Sub
 
     <Fact>
+    Public Sub DataRow_NullableIntegerByIndexFromLongColumn()
+        Dim dt As New DataTable
+        dt.Columns.Add("ID_ADR", GetType(Long))
+        dt.Rows.Add(42L)
+        Assert.Equal(New Integer?(42), dt.Rows(0).ToFieldValue(Of Integer?)(0))
+    End Sub
+
+    <Fact>
     Public Sub ModuleConfig_SelectionAsTextNamesTheColumns()
         Dim cfg As New ModuleConfig()
         cfg.AddColumn(New ModuleConfigColumn(57, "Holzart"))

@@ -62,6 +62,16 @@ Public Class GalleZaTests
     End Sub
 
     <Fact>
+    Public Sub PolygonOfProjectedPointsIsClosed()
+        Dim pts As New List(Of GeoPoint) From {New GeoPoint(UtmN, UtmE, 25832), New GeoPoint(UtmN, UtmE + 100, 25832), New GeoPoint(UtmN + 100, UtmE + 100, 25832)}
+        Dim poly As New GeoPolygon(pts)
+
+        Assert.Equal(4, poly.geoPoints.Count)
+        Dim wkt As String = New GeoObject(New List(Of GeoElement) From {poly}, "POLYGON").SQL_Geometry.Split("'"c)(1)
+        Assert.True(New NetTopologySuite.IO.WKTReader().Read(wkt).IsValid)
+    End Sub
+
+    <Fact>
     Public Sub CoordinateIsParsedFromDegreesMinutesSeconds()
         Assert.Equal(48.2083333, CDbl(C_GeoComm.Parse("48°12'30"" N")), 6)
         Assert.Equal(-11.5125, CDbl(C_GeoComm.Parse("11°30'45"" W")), 6)

@@ -44,6 +44,56 @@ Public Class JalviViaTests
     End Sub
 
     <Fact>
+    Public Sub UserControlLayout_WithStandardGrid_RestoresItAndTheGridAfterIt()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Using uc As New DevExpress.XtraEditors.XtraUserControl With {.Name = "ucDgv"}
+            Dim dgv As New DataGridView With {.Name = "dgvTest"}
+            dgv.Columns.Add("ART", "Art")
+            dgv.Columns.Add("MENGE", "Menge")
+            uc.Controls.Add(dgv)
+            Dim gc = NewGrid()
+            uc.Controls.Add(gc)
+            Dim gv = CType(gc.MainView, GridView)
+            dgv.Columns(1).Width = 150
+            gv.Columns("NAME").Width = 140
+            Call New C_LayoutmanagerXML(dir).SaveUctDX(uc, "ucDgv", {gc})
+
+            dgv.Columns(1).Width = 60
+            gv.Columns("NAME").Width = 60
+            Assert.True(New C_LayoutmanagerXML(dir).LoadUctDX(uc, "ucDgv", {gc}))
+
+            Assert.Equal(150, dgv.Columns(1).Width)
+            Assert.Equal(140, gv.Columns("NAME").Width)
+        End Using
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub FormLayout_WithComparisonFilter_KeepsFilterAndSorting()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Using f As New DevExpress.XtraEditors.XtraForm With {.Name = "fFilter"}
+            Dim gc = NewGrid()
+            f.Controls.Add(gc)
+            Dim gv = CType(gc.MainView, GridView)
+            gv.Columns("NAME").SortOrder = ColumnSortOrder.Descending
+            gv.Columns("MENGE").FilterInfo = New ColumnFilterInfo("[MENGE] > 10")
+            gv.Columns("ID").Visible = False
+            Call New C_LayoutmanagerXML(dir).SaveFormDX(f, {gc})
+
+            gv.ClearSorting()
+            gv.ClearColumnsFilter()
+            Call New C_LayoutmanagerXML(dir).LoadFormDX(f, {gc})
+
+            Assert.Equal(ColumnSortOrder.Descending, gv.Columns("NAME").SortOrder)
+            Assert.Equal("[MENGE] > 10", gv.ActiveFilterString)
+            Assert.False(gv.Columns("ID").Visible)
+        End Using
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
     Public Sub LoadUct_WithoutPositionFile_ReturnsFalse()
         Using uc As New DevExpress.XtraEditors.XtraUserControl With {.Name = "ucNone"}
             Dim dir As String = Path.Combine(Path.GetTempPath(), "jalvivia_" & Guid.NewGuid().ToString("N"))

@@ -76,7 +76,7 @@ Public Module ExtensionsDataRow
             Return CType(value, T)
         Else
             Try
-                Return CType(Convert.ChangeType(value, GetType(T)), T)
+                Return CType(Convert.ChangeType(value, GetTargetType(Of T)()), T)
 
             Catch
                 Return Nothing
