@@ -20,7 +20,14 @@ Public Class C_WebApiNG
         Dim httpContent = New StringContent(jsonContent, Encoding.UTF8, "application/json")
 
         Dim _httpClient = New HttpClient()
-        Dim response = _httpClient.PostAsync(loginUrl, httpContent).Result
+        Dim response As HttpResponseMessage
+        Try
+            response = _httpClient.PostAsync(loginUrl, httpContent).Result
+        Catch ex As Exception
+            ' An unreachable service gives no token, as a refused login does.
+            Console.WriteLine("Login failed: " & ex.GetBaseException().Message)
+            Return bearerToken
+        End Try
 
         If response.IsSuccessStatusCode Then
             Dim responseContent = response.Content.ReadAsStringAsync().Result
@@ -237,9 +244,9 @@ Public Class C_WebApiNG
         Dim strUrl As String = urlService + "/api/XRech/Validate"
         Dim xRechJson = JsonConvert.SerializeObject(reqPar)
         Dim httpContent = New StringContent(xRechJson, Encoding.UTF8, "application/json")
-        Dim pp = httpClient.PostAsync(strUrl, httpContent)
-        pp.Wait()
         Try
+            Dim pp = httpClient.PostAsync(strUrl, httpContent)
+            pp.Wait()
 
             Dim res As HttpResponseMessage = pp.Result
             Dim resJson As Task(Of String) = res.Content.ReadAsStringAsync()

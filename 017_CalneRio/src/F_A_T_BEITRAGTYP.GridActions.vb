@@ -185,13 +185,13 @@ Partial Public Class F_A_T_BEITRAGTYP
                                    , {"STANDART", uccStandart} _
                                    , {"UNZULASSIG", uccUnzulassig}
                                     })
+        End If
 
-            ' _pokud jde o standardní typ, tak je třeba všechny ostatní nastavit jako nestandartní
-            If uccStandart.ValueChecked = True Then
-                ' This runs after the row update, so the row saved here keeps STANDART = 1 and
-                ' every other row gets 0.
-                C_Data.ExecuteSQL("UPDATE T_BEITRAGTYP SET STANDART = 0 WHERE ID <> " & _ID)
-            End If
+        ' _pokud jde o standardní typ, tak je třeba všechny ostatní nastavit jako nestandartní
+        If uccStandart.ValueChecked = True Then
+            ' This runs after the row is inserted or updated, so the row saved here keeps
+            ' STANDART = 1 and every other row gets 0.
+            C_Data.ExecuteSQL("UPDATE T_BEITRAGTYP SET STANDART = 0 WHERE ID <> " & _ID)
         End If
 
         EnableButtons(True)

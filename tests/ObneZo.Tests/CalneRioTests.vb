@@ -150,6 +150,66 @@ Public Class CalneRioTests
     End Sub
 
     <Fact>
+    Public Sub F_A_T_BEITRAGTYP_NewStandardTypeSaved_TheOldStandardTypeLosesTheMark()
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        C_Data.ExecuteSQL("INSERT INTO T_BEITRAGTYP (ID, NUMMER, KURZ, LANG, STANDART) VALUES (1, '1', 'FL', 'Flaechenbeitrag', 1)")
+        Try
+            Using f As New F_A_T_BEITRAGTYP()
+                Dim m As Func(Of String, Object) = Function(n) GetType(F_A_T_BEITRAGTYP).GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                AddHandler f.Shown, Sub() f.BeginInvoke(New Action(
+                    Sub()
+                        m("bbiNeu").PerformClick()
+                        m("ucnNummer").Value = "2"
+                        m("uctKurz").Value = "FX"
+                        m("uctLang").Value = "Festbeitrag"
+                        m("uccStandart").ValueChecked = True
+                        m("bbiSpeichern").PerformClick()
+                        If m("bbiSpeichern").Enabled Then m("bbiAbbrechen").PerformClick()
+                        f.Close()
+                    End Sub))
+                f.Run(False)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+
+        Assert.False(File.Exists(log), If(File.Exists(log), File.ReadAllText(log), ""))
+        ' The new type is the only standard one.
+        Assert.Equal({"1 0", "2 1"}, C_Data.Table("SELECT ID, STANDART FROM T_BEITRAGTYP ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & If(CBool(r(1)), 1, 0)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub C_WebApiNG_ValidationServiceUnreachable_TheFileValidationShowsTheNetworkError()
+        Dim xml As String = Path.Combine(_dir, "rechnung.xml")
+        File.WriteAllText(xml, "<Invoice/>")
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        Try
+            ' Nothing serves the validation's address on this machine.
+            C_WebApiNG.validateXrechnungFile(xml)
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+        Assert.Contains("Network error", File.ReadAllText(log))
+    End Sub
+
+    <Fact>
+    Public Sub C_WebApiNG_ValidationServiceUnreachable_TheXmlValidationShowsItsError()
+        Dim xml As String = Path.Combine(_dir, "rechnung.xml")
+        File.WriteAllText(xml, "<Invoice/>")
+        Dim log As String = Path.Combine(_dir, "messages.log")
+        Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
+        Try
+            ' Nothing serves the validation's address on this machine.
+            C_WebApiNG.validateXrech(xml, "", "XRechnung")
+        Finally
+            Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", Nothing)
+        End Try
+        Assert.Contains("Error Xrech", File.ReadAllText(log))
+    End Sub
+
+    <Fact>
     Public Sub F_A_T_KLR_ZAHLART_FromTheNavigation_NewThenSave_InTheGenericEditor_WritesTheRow()
         Dim log As String = Path.Combine(_dir, "messages.log")
         Environment.SetEnvironmentVariable("OBNEZO_MESSAGEBOX_LOG", log)
