@@ -23,9 +23,8 @@ Public Class C_WebApiNG
         Dim response As HttpResponseMessage
         Try
             response = _httpClient.PostAsync(loginUrl, httpContent).Result
-        Catch ex As Exception
+        Catch
             ' An unreachable service gives no token, as a refused login does.
-            Console.WriteLine("Login failed: " & ex.GetBaseException().Message)
             Return bearerToken
         End Try
 
