@@ -113,10 +113,10 @@ Partial Public Class F_BRIRIVO_BM
         bbiSpeichernClose.Visibility = bbiSpeichern.Visibility
         bbiAbbrechen.Visibility = bbiSpeichern.Visibility
 
-        ' For the header and free data tabs, this hides the order, quantity, status and dispatch
-        ' items that the loop made visible.
+        ' For the pictures tab, this hides the order, quantity, status and dispatch items that the
+        ' loop made visible; for the header and free data tabs, the picture export.
         Select Case xtcTransAuft.SelectedTabPage.Name
-            Case xtpAbfrachtungsMeldung.Name, xtpFreidaten.Name
+            Case xtpBilder.Name
                 bbiTransportauftrag.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 bbiNeuAbfOrt.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 bbiSollmengeLiefer.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
@@ -129,7 +129,7 @@ Partial Public Class F_BRIRIVO_BM
                 bbiSenden.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 bbiCreateVorlage.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
 
-            Case xtpBilder.Name
+            Case xtpAbfrachtungsMeldung.Name, xtpFreidaten.Name
                 bbiBildExport.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         End Select
 

@@ -124,6 +124,39 @@ Public Class HabEntryJobsTests
         Assert.Equal("1 1 1 20 10|3 2 2 2 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDbl(v))))))
     End Sub
 
+    <Fact>
+    Public Sub NHEntries_OfEntriesWithoutVolume_BookedWithTheirPieces()
+        MasterRows()
+        ' Spruce books 10 % as NH spruce; the list holds one spruce entry of 10 pieces without a volume.
+        For Each q In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'NF', N'NH Fichte')",
+                       "UPDATE T_HOLZART SET ID_T_HOLZART_NH = 2, NH_ANTEIL = 10 WHERE ID = 1",
+                       "INSERT INTO T_HOLZSORTE (KURZ, LANG, CALC_STKL, NH_HOLZ) VALUES (N'NH', N'NH-Holz', 0, 1)",
+                       "UPDATE T_HOLZSORTE SET NH_HOLZ = 0 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB_KOPF_DEF (ID_HAB_KOPF) VALUES (1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_ERFASSUNGSART, ID_T_HOLZSORTE, ID_T_HOLZART, STK, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 1, 10, 1)",
+                       "INSERT INTO HAB_ZUSATZ (ID_HAB) VALUES (1)"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        ' NH booking on the entries' page, the shares confirmed, the new NH entries added.
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
+                           End Sub
+        t.Start()
+        Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
+            Sub(f)
+                Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
+                xtc.SelectedTabPage = Field(Of DevExpress.XtraTab.XtraTabPage)(f, "xtpHabdaten")
+                Field(Of DevExpress.XtraBars.BarButtonItem)(xtc.SelectedTabPage.Controls(0), "bbiNHholzBuchen").PerformClick()
+            End Sub)
+        t.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("in the form; messages: " & Messages(), failure)
+        Assert.Contains("Fertig!", Messages())
+        Assert.Equal("1 1 1 - 10|2 2 2 - 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) If(IsDBNull(v), "-", CDbl(v).ToString))))))
+    End Sub
+
     ''' <summary>Entry 1 of list 1; its forest owner holds certificates W-1 (not permitted) and W-2, its buyer K-1.</summary>
     Private Shared Sub SeedEntryWithCertificates()
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",

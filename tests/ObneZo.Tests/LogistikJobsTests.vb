@@ -164,6 +164,21 @@ Public Class LogistikJobsTests
     End Sub
 
     <Fact>
+    Public Sub WoodReadyNotice_HeaderAndPicturesTabs_OfferTheirOwnSpecialActions()
+        DorlaVex.C_Data.ExecuteSQL("INSERT INTO BEREITSMELDUNG (NUMMER, MENGE_GESAMT, IST_VORLAGE, GUID) VALUES (N'BM-001', 50, 0, N'SIN-1')")
+        Dim items = {"bbiSenden", "bbiStorno", "bbiCreateVorlage", "bciFreigaben", "bbiTransportauftrag", "bbiBildExport"}
+        Dim onHeader As String = "", onPictures As String = ""
+        InNode(Of Global.ObneZo.F_BRIRIVO_BM)("BER_MEL", 1,
+            Sub(f)
+                onHeader = String.Join("|", items.Select(Function(n) CType(M(f, n), DevExpress.XtraBars.BarItem).Visibility.ToString))
+                CType(M(f, "xtcTransAuft"), DevExpress.XtraTab.XtraTabControl).SelectedTabPage = CType(M(f, "xtpBilder"), DevExpress.XtraTab.XtraTabPage)
+                onPictures = String.Join("|", items.Select(Function(n) CType(M(f, n), DevExpress.XtraBars.BarItem).Visibility.ToString))
+            End Sub)
+        Assert.Equal("Always|Always|Always|Always|Always|Never", onHeader)
+        Assert.Equal("Never|Never|Never|Never|Never|Always", onPictures)
+    End Sub
+
+    <Fact>
     Public Sub WoodReadyNoticeTemplate_Saved_ThenANoticeMadeFromIt()
         NumberFormat("LOGBER", "BM-XXX")
         DorlaVex.C_Data.ExecuteSQL("INSERT INTO T_ME (KURZ, LANG, HOLZ) VALUES (N'fm', N'Festmeter', 1)")
