@@ -95,55 +95,61 @@ Partial Public Class c_hab
         Dim apUFakt As New c_HAB_UFakt
 
         Dim apdtNH As DataTable = C_Data.Table("SELECT ID,ID_T_HOLZART_NH,ID_T_QUASATOR,ID_T_NA,ID_T_KALAMITAET,KUBATUR,STK,NH_ANTEIL FROM #TMP_NH WHERE ISNULL(NH_ANTEIL,0) <> 0")
-        For ii As Integer = 0 To apdtNH.Rows.Count - 1
-            Dim apDR As DataRow = apdtNH.Rows(ii)
-            Dim apNH_ANTEIL As Integer = 0
-            If apDR("NH_ANTEIL").ToString() <> "" AndAlso apDR("NH_ANTEIL") <> 0 Then
-                apNH_ANTEIL = apDR("NH_ANTEIL")
-            End If
-            If apNH_ANTEIL = 0 Then Continue For
-            Dim apKubatur As String = apDR("KUBATUR").ToString()
-            Dim apID_T_HOLZART As String = apDR("ID_T_HOLZART_NH").ToString()
-            Dim apSTK As String = apDR("STK").ToString()
-            Dim apUFaktWert As String = "1"
+        Try
+            For ii As Integer = 0 To apdtNH.Rows.Count - 1
+                Dim apDR As DataRow = apdtNH.Rows(ii)
+                Dim apNH_ANTEIL As Integer = 0
+                If apDR("NH_ANTEIL").ToString() <> "" AndAlso apDR("NH_ANTEIL") <> 0 Then
+                    apNH_ANTEIL = apDR("NH_ANTEIL")
+                End If
+                If apNH_ANTEIL = 0 Then Continue For
+                Dim apKubatur As String = apDR("KUBATUR").ToString()
+                Dim apID_T_HOLZART As String = apDR("ID_T_HOLZART_NH").ToString()
+                Dim apSTK As String = apDR("STK").ToString()
+                Dim apUFaktWert As String = "1"
 
-            If apKubatur <> "" AndAlso CDec(apKubatur) <> 0 Then
-                ' Example: 12.34 * 15 / 100 = 1.851, formatted with "0.000" when rounding is 3.
-                ' Empty or zero volumes pass through unchanged.
-                apKubatur = c_format.to_string(CDbl(apKubatur) * apNH_ANTEIL / 100, "0." & StrDup(apMengeRundung, "0"))
-            End If
-            Dim apMENGE As String = apKubatur
+                If apKubatur <> "" AndAlso CDec(apKubatur) <> 0 Then
+                    ' Example: 12.34 * 15 / 100 = 1.851, formatted with "0.000" when rounding is 3.
+                    ' Empty or zero volumes pass through unchanged.
+                    apKubatur = c_format.to_string(CDbl(apKubatur) * apNH_ANTEIL / 100, "0." & StrDup(apMengeRundung, "0"))
+                End If
+                Dim apMENGE As String = apKubatur
 
-            If apSTK <> "" AndAlso CDbl(apSTK) <> 0 Then
-                ' Example: 7 pieces at 15 % gives 1.05, which is written as "1".
-                apSTK = c_format.to_string(CDbl(apSTK) * apNH_ANTEIL / 100, "0")
-            End If
+                If apSTK <> "" AndAlso CDbl(apSTK) <> 0 Then
+                    ' Example: 7 pieces at 15 % gives 1.05, which is written as "1".
+                    apSTK = c_format.to_string(CDbl(apSTK) * apNH_ANTEIL / 100, "0")
+                End If
 
-            Dim apManualUFAKT As Boolean = False
-            ' One instance serves every row, so it is reset before each SetValue.
-            apUFakt.SetNull(True)
-            apUFakt.SetValue(apID_T_ME, apMENGE, apKubatur, apUFaktWert, apManualUFAKT, apID_T_HOLZART, apID_T_HOLZSORTE, "", "", "", "")
-            ' The insert procedure returns the new ID in its first cell. The UPDATE below then
-            ' fills in that row.
-            apNBK = C_DATA.Table("midetor_HAB_INS", New SqlParameter() {C_DATA.ParBindInt32("ID_HAB_KOPF", pIdHabKopf), C_DATA.ParBindInt32("ID_USERS", C_SharedData.ID_User), C_DATA.ParBindInt32("ID_USERS_ANDERUNG", C_SharedData.ID_User)}).Rows(0)(0)
-            ' c_format may give a decimal comma, so values are switched to a dot for the SQL
-            ' literal. Empty values become NULL.
-            C_DATA.ExecuteSQL("UPDATE HAB Set ID_T_HABART = " & pID_T_HABART & ",ID_T_ERFASSUNGSART = (SELECT MIN(ID) FROM T_ERFASSUNGSART WHERE TYP='SUMMEN')," &
-                        "ID_T_QUASATOR = " & If(apDR("ID_T_QUASATOR").ToString() = "", "NULL", apDR("ID_T_QUASATOR").ToString()) &
-                        If(apID_T_HOLZART = "", "", ",ID_T_HOLZART = " & apID_T_HOLZART) &
-                        If(apID_T_HOLZSORTE = "", "", ",ID_T_HOLZSORTE = " & apID_T_HOLZSORTE) &
-                        ",MENGE = " & If(apMENGE = "", "NULL", apMENGE.Replace(",", ".")) & ",ID_T_ME = " & apID_T_ME & ", KUBATUR = " & If(apKubatur = "", "NULL", apKubatur.Replace(",", ".")) & ", UFAKT = " & If(apUFaktWert = "", "NULL", apUFaktWert.Replace(",", ".")) & ",MENGE_RM = " & If(apUFakt.RM.Menge = "", "NULL", CDec(apUFakt.RM.Menge).ToString().Replace(",", ".")) & ", MENGE_ATTO = " & If(apUFakt.ATTO.Menge = "", "NULL", CDec(apUFakt.ATTO.Menge).ToString().Replace(",", ".")) & ", MENGE_SRM = " & If(apUFakt.SRM.Menge = "", "NULL", CDec(apUFakt.SRM.Menge).ToString().Replace(",", ".")) & ", MENGE_MWH = " & If(apUFakt.MWH.Menge = "", "NULL", CDec(apUFakt.MWH.Menge).ToString().Replace(",", ".")) & ", MENGE_TRANSP = " & If(apUFakt.TRANSP.Menge = "", "NULL", CDec(apUFakt.TRANSP.Menge).ToString().Replace(",", ".")) & ", MENGE_LUTRO = " & If(apUFakt.LUTRO.Menge = "", "NULL", CDec(apUFakt.LUTRO.Menge).ToString().Replace(",", ".")) & ", UFAKT_RM = " & If(apUFakt.RM.Ufakt = "", "NULL", CDec(apUFakt.RM.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_ATTO = " & If(apUFakt.ATTO.Ufakt = "", "NULL", CDec(apUFakt.ATTO.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_SRM = " & If(apUFakt.SRM.Ufakt = "", "NULL", CDec(apUFakt.SRM.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_MWH = " & If(apUFakt.MWH.Ufakt = "", "NULL", CDec(apUFakt.MWH.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_TRANSP = " & If(apUFakt.TRANSP.Ufakt = "", "NULL", CDec(apUFakt.TRANSP.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_LUTRO = " & If(apUFakt.LUTRO.Ufakt = "", "NULL", CDec(apUFakt.LUTRO.Ufakt).ToString().Replace(",", ".")) &
-                        ", MANUEL_KUBATUR_UFAKT = " & If(apManualUFAKT, 1, 0) &
-                        ", MANUEL_RM_UFAKT = " & If(apUFakt.RM.Manual, 1, 0) &
-                        ", MANUEL_ATTO_UFAKT = " & If(apUFakt.ATTO.Manual, 1, 0) &
-                        ", MANUEL_SRM_UFAKT = " & If(apUFakt.SRM.Manual, 1, 0) &
-                        ", MANUEL_MWH_UFAKT = " & If(apUFakt.MWH.Manual, 1, 0) &
-                        ", MANUEL_TRANSP_UFAKT = " & If(apUFakt.TRANSP.Manual, 1, 0) &
-                        ",  MANUEL_LUTRO_UFAKT = " & If(apUFakt.LUTRO.Manual, 1, 0) &
-                        ",STK = " & IIf(apSTK = "", "NULL", apSTK) &
-                        ", " & " ID_T_NA = " & IIf(apDR("ID_T_NA").ToString() = "", "NULL", apDR("ID_T_NA").ToString()) &
-                        "," & " ID_T_KALAMITAET = " & IIf(apDR("ID_T_KALAMITAET").ToString() = "", "NULL", apDR("ID_T_KALAMITAET").ToString()) & "" & " WHERE ID = " & apNBK)
-        Next
+                Dim apManualUFAKT As Boolean = False
+                ' One instance serves every row, so it is reset before each SetValue.
+                apUFakt.SetNull(True)
+                apUFakt.SetValue(apID_T_ME, apMENGE, apKubatur, apUFaktWert, apManualUFAKT, apID_T_HOLZART, apID_T_HOLZSORTE, "", "", "", "")
+                ' The insert procedure returns the new ID in its first cell. The UPDATE below then
+                ' fills in that row.
+                apNBK = C_DATA.Table("midetor_HAB_INS", New SqlParameter() {C_DATA.ParBindInt32("ID_HAB_KOPF", pIdHabKopf), C_DATA.ParBindInt32("ID_USERS", C_SharedData.ID_User), C_DATA.ParBindInt32("ID_USERS_ANDERUNG", C_SharedData.ID_User)}).Rows(0)(0)
+                ' c_format may give a decimal comma, so values are switched to a dot for the SQL
+                ' literal. Empty values become NULL.
+                C_DATA.ExecuteSQL("UPDATE HAB Set ID_T_HABART = " & pID_T_HABART & ",ID_T_ERFASSUNGSART = (SELECT MIN(ID) FROM T_ERFASSUNGSART WHERE TYP='SUMMEN')," &
+                            "ID_T_QUASATOR = " & If(apDR("ID_T_QUASATOR").ToString() = "", "NULL", apDR("ID_T_QUASATOR").ToString()) &
+                            If(apID_T_HOLZART = "", "", ",ID_T_HOLZART = " & apID_T_HOLZART) &
+                            If(apID_T_HOLZSORTE = "", "", ",ID_T_HOLZSORTE = " & apID_T_HOLZSORTE) &
+                            ",MENGE = " & If(apMENGE = "", "NULL", apMENGE.Replace(",", ".")) & ",ID_T_ME = " & apID_T_ME & ", KUBATUR = " & If(apKubatur = "", "NULL", apKubatur.Replace(",", ".")) & ", UFAKT = " & If(apUFaktWert = "", "NULL", apUFaktWert.Replace(",", ".")) & ",MENGE_RM = " & If(apUFakt.RM.Menge = "", "NULL", CDec(apUFakt.RM.Menge).ToString().Replace(",", ".")) & ", MENGE_ATTO = " & If(apUFakt.ATTO.Menge = "", "NULL", CDec(apUFakt.ATTO.Menge).ToString().Replace(",", ".")) & ", MENGE_SRM = " & If(apUFakt.SRM.Menge = "", "NULL", CDec(apUFakt.SRM.Menge).ToString().Replace(",", ".")) & ", MENGE_MWH = " & If(apUFakt.MWH.Menge = "", "NULL", CDec(apUFakt.MWH.Menge).ToString().Replace(",", ".")) & ", MENGE_TRANSP = " & If(apUFakt.TRANSP.Menge = "", "NULL", CDec(apUFakt.TRANSP.Menge).ToString().Replace(",", ".")) & ", MENGE_LUTRO = " & If(apUFakt.LUTRO.Menge = "", "NULL", CDec(apUFakt.LUTRO.Menge).ToString().Replace(",", ".")) & ", UFAKT_RM = " & If(apUFakt.RM.Ufakt = "", "NULL", CDec(apUFakt.RM.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_ATTO = " & If(apUFakt.ATTO.Ufakt = "", "NULL", CDec(apUFakt.ATTO.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_SRM = " & If(apUFakt.SRM.Ufakt = "", "NULL", CDec(apUFakt.SRM.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_MWH = " & If(apUFakt.MWH.Ufakt = "", "NULL", CDec(apUFakt.MWH.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_TRANSP = " & If(apUFakt.TRANSP.Ufakt = "", "NULL", CDec(apUFakt.TRANSP.Ufakt).ToString().Replace(",", ".")) & ", UFAKT_LUTRO = " & If(apUFakt.LUTRO.Ufakt = "", "NULL", CDec(apUFakt.LUTRO.Ufakt).ToString().Replace(",", ".")) &
+                            ", MANUEL_KUBATUR_UFAKT = " & If(apManualUFAKT, 1, 0) &
+                            ", MANUEL_RM_UFAKT = " & If(apUFakt.RM.Manual, 1, 0) &
+                            ", MANUEL_ATTO_UFAKT = " & If(apUFakt.ATTO.Manual, 1, 0) &
+                            ", MANUEL_SRM_UFAKT = " & If(apUFakt.SRM.Manual, 1, 0) &
+                            ", MANUEL_MWH_UFAKT = " & If(apUFakt.MWH.Manual, 1, 0) &
+                            ", MANUEL_TRANSP_UFAKT = " & If(apUFakt.TRANSP.Manual, 1, 0) &
+                            ",  MANUEL_LUTRO_UFAKT = " & If(apUFakt.LUTRO.Manual, 1, 0) &
+                            ",STK = " & IIf(apSTK = "", "NULL", apSTK) &
+                            ", " & " ID_T_NA = " & IIf(apDR("ID_T_NA").ToString() = "", "NULL", apDR("ID_T_NA").ToString()) &
+                            "," & " ID_T_KALAMITAET = " & IIf(apDR("ID_T_KALAMITAET").ToString() = "", "NULL", apDR("ID_T_KALAMITAET").ToString()) & "" & " WHERE ID = " & apNBK)
+            Next
+        Catch
+            ' The temp table goes with a failed entry too, so the next booking can build it again.
+            C_DATA.ExecuteSQL("DROP TABLE #TMP_NH")
+            Throw
+        End Try
         apdtNH = Nothing
 
         C_DATA.ExecuteSQL("DROP TABLE #TMP_NH")

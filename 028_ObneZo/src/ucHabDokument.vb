@@ -537,7 +537,8 @@ Public Class ucHabDokument
     End Sub
     Private Sub gcDoc_DragEnter(sender As Object, e As DragEventArgs) Handles gcDoc.DragEnter
 
-        If IsReadOnly Then
+        ' Only files are taken: the drop reads the dragged data as a file list.
+        If IsReadOnly OrElse Not e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.None
         Else
             ' KeyState 2 is the right mouse button alone. Any other combination gives Copy.

@@ -157,6 +157,43 @@ Public Class HabEntryJobsTests
         Assert.Equal("1 1 1 - 10|2 2 2 - 1", String.Join("|", DorlaVex.C_Data.Table("SELECT ID, ID_T_HOLZSORTE, ID_T_HOLZART, KUBATUR, STK FROM HAB ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) If(IsDBNull(v), "-", CDbl(v).ToString))))))
     End Sub
 
+    <Fact>
+    Public Sub NHEntries_BookingFailed_BookedAgainOnceTheUnitIsSet()
+        MasterRows()
+        ' Spruce books 10 % as NH spruce; no unit is marked as the cubic metre, so the first booking's update fails.
+        For Each q In {"INSERT INTO T_HOLZART (KURZ, LANG) VALUES (N'NF', N'NH Fichte')",
+                       "UPDATE T_HOLZART SET ID_T_HOLZART_NH = 2, NH_ANTEIL = 10 WHERE ID = 1",
+                       "UPDATE T_HOLZSORTE SET NH_HOLZ = 0 WHERE ID = 1",
+                       "INSERT INTO HAB_KOPF (NAME, ID_ACL) VALUES (N'Hieb 1', 1)",
+                       "INSERT INTO HAB (ID_HAB_KOPF, NUMMER, ID_T_HABART, ID_T_HOLZSORTE, ID_T_HOLZART, STK, KUBATUR, ID_T_ME) VALUES (1, N'1', 1, 1, 1, 10, 20, 1)",
+                       "UPDATE T_ME SET FM = 0"}
+            DorlaVex.C_Data.ExecuteSQL(q)
+        Next
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
+                           End Sub
+        t.Start()
+        Assert.ThrowsAny(Of Exception)(Function() Global.ObneZo.c_hab.OnNHholzBuchen_ItemClick(1, 1))
+        ' The unit marked, the booking done again.
+        DorlaVex.C_Data.ExecuteSQL("UPDATE T_ME SET FM = 1")
+        Dim booked = Global.ObneZo.c_hab.OnNHholzBuchen_ItemClick(1, 1)
+        t.Dispose()
+        Assert.True(booked > 0)
+    End Sub
+
+    <Fact>
+    Public Sub EntryDocuments_TextDraggedOntoTheList_NotTaken()
+        Using uc As New Global.ObneZo.ucHabDokument()
+            Dim grid = Field(Of Control)(uc, "gcDoc"), flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim e As New DragEventArgs(New DataObject("Abfuhr"), 0, 0, 0, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.None)
+            GetType(Control).GetMethod("OnDragEnter", flags).Invoke(grid, {e})
+            ' The drop follows only where the drag was taken.
+            If e.Effect <> DragDropEffects.None Then GetType(Control).GetMethod("OnDragDrop", flags).Invoke(grid, {e})
+        End Using
+    End Sub
+
     ''' <summary>Entry 1 of list 1; its forest owner holds certificates W-1 (not permitted) and W-2, its buyer K-1.</summary>
     Private Shared Sub SeedEntryWithCertificates()
         For Each q In {"INSERT INTO T_HABART (KURZ, LANG, STANDART) VALUES (N'RH', N'Rundholz', 1)",
