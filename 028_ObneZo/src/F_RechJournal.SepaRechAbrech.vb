@@ -49,6 +49,7 @@ Partial Public Class F_RechJournal
                     ' opens the block, so each block gets its own id, e.g. "EZ00100110420".
                     pmtinf(UBound(pmtinf)).PmtInfId = "EZ00" & pDtByRef.Rows(0).Item("ADRNR").ToString & pDtByRef.Rows(pDtByRef.Rows.Count - 1).Item("ADRNR").ToString & i.ToString
                     pmtinf(UBound(pmtinf)).PmtMtd = pain_008_001_02_GBIC_3.PaymentMethod2Code.DD
+                    pmtinf(UBound(pmtinf)).PmtTpInf = New pain_008_001_02_GBIC_3.PaymentTypeInformationSDD With {.SvcLvl = New pain_008_001_02_GBIC_3.ServiceLevelSEPA With {.Cd = pain_008_001_02_GBIC_3.ServiceLevelSEPACode.SEPA}, .LclInstrm = New pain_008_001_02_GBIC_3.LocalInstrumentSEPA With {.Cd = pain_008_001_02_GBIC_3.LocalInstrumentSEPACode.CORE}, .SeqTp = pain_008_001_02_GBIC_3.SequenceType1Code.RCUR}
                     pmtinf(UBound(pmtinf)).ReqdColltnDt = CDate(.Item("DATUM"))
                     pmtinf(UBound(pmtinf)).Cdtr = New pain_008_001_02_GBIC_3.PartyIdentificationSEPA5 With {.Nm = KontoInHaber}
                     ' Spaces are stripped from IBANs, while BICs are written as entered.

@@ -71,6 +71,7 @@ Public Class SepaTests
             Dim ueberweisung = Text.RegularExpressions.Regex.Replace(File.ReadAllText(Export(lieferant, "pain.001.001.09.xsd")), ">\s+<", "><")
             ' The buyers' two invoices are collected from their accounts, the supplier's is paid to his.
             Assert.Contains("<CtrlSum>250.65</CtrlSum>", lastschrift)
+            Assert.Contains("<PmtTpInf><SvcLvl><Cd>SEPA</Cd></SvcLvl><LclInstrm><Cd>CORE</Cd></LclInstrm><SeqTp>RCUR</SeqTp></PmtTpInf>", lastschrift)
             For i = 0 To 1
                 Assert.Contains("<InstdAmt Ccy=""EUR"">" & betrag(i) & "</InstdAmt>", lastschrift)
                 Assert.Contains("<DbtrAcct><Id><IBAN>" & ibans(i) & "</IBAN>", lastschrift)

@@ -34,6 +34,7 @@ Public Class PaymentInstructionInformationSDD
     Public Property PmtMtd As PaymentMethod2Code
     Public Property NbOfTxs As String
     Public Property CtrlSum As Decimal
+    Public Property PmtTpInf As PaymentTypeInformationSDD
     <XmlElement(DataType:="date")> Public Property ReqdColltnDt As Date
     Public Property Cdtr As PartyIdentificationSEPA5
     Public Property CdtrAcct As CashAccountSEPA1
@@ -43,6 +44,35 @@ End Class
 
 Public Enum PaymentMethod2Code
     DD
+End Enum
+
+<Serializable()>
+Public Class PaymentTypeInformationSDD
+    Public Property SvcLvl As ServiceLevelSEPA
+    Public Property LclInstrm As LocalInstrumentSEPA
+    Public Property SeqTp As SequenceType1Code
+End Class
+
+<Serializable()>
+Public Class ServiceLevelSEPA
+    Public Property Cd As ServiceLevelSEPACode
+End Class
+
+Public Enum ServiceLevelSEPACode
+    SEPA
+End Enum
+
+<Serializable()>
+Public Class LocalInstrumentSEPA
+    Public Property Cd As LocalInstrumentSEPACode
+End Class
+
+Public Enum LocalInstrumentSEPACode
+    CORE
+End Enum
+
+Public Enum SequenceType1Code
+    RCUR
 End Enum
 
 <Serializable()>
