@@ -107,8 +107,8 @@ Public Class C_GeoComm
             End If
 
             ' Mid(Format(0, "0.0"), 2, 1) is the current culture's decimal separator, so
-            ' "46°57’3,2"" gives "465703.02" on a machine that uses a dot.
-            NormalizeCoordinate = Right("00" & degr.Trim, 2) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & Right("00" & sec(1).Trim, 2)
+            ' "46°57’3,2"" gives "465703.20" on a machine that uses a dot.
+            NormalizeCoordinate = degr.Trim.PadLeft(2, "0"c) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & sec(1).Trim.PadRight(2, "0"c)
 
         Else
             ' "46.57.03" is treated as "46 57 03" and handled by the three-part branch.
@@ -134,7 +134,7 @@ Public Class C_GeoComm
                         sec(1) = ""
                     End If
 
-                    NormalizeCoordinate = Right("00" & degr.Trim(), 2) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & Right("00" & sec(1).Trim, 2)
+                    NormalizeCoordinate = degr.Trim().PadLeft(2, "0"c) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & sec(1).Trim.PadRight(2, "0"c)
                 ElseIf (UBound(s)) <> 0 Then
                     NormalizeCoordinate = ConvertDMStoDecimalString(v)
                 Else
@@ -156,7 +156,7 @@ Public Class C_GeoComm
                 sec(1) = ""
             End If
 
-            ConvertDMStoDecimalString = Right("00" & degr.Trim, 2) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & Right("00" & sec(1).Trim, 2)
+            ConvertDMStoDecimalString = degr.Trim.PadLeft(2, "0"c) & Right("00" & min.Trim, 2) & Right("00" & sec(0).Trim, 2) & Mid(Format(0, "0.0"), 2, 1) & sec(1).Trim.PadRight(2, "0"c)
         Else
             ConvertDMStoDecimalString = ConvertDMSToDecimal(v)
         End If

@@ -150,6 +150,12 @@ Public Class CalbeTraTests
     End Sub
 
     <Fact>
+    Public Sub ExtensionsSQL_ConvertToTypeGivesStringsAsPlainText()
+        Assert.Equal("O'Brien", ConvertToType("O'Brien"))
+        Assert.Equal("", ConvertToType(""))
+    End Sub
+
+    <Fact>
     Public Sub DataRow_NullableIntegerByIndexFromLongColumn()
         Dim dt As New DataTable
         dt.Columns.Add("ID_ADR", GetType(Long))

@@ -96,4 +96,11 @@ Public Class GalleZaTests
         Assert.Equal(-33.7533333, CDbl(c.Latitude), 6)
         Assert.Equal(151.2083333, CDbl(c.Longitude), 6)
     End Sub
+
+    <Fact>
+    Public Sub DegreesMinutesSecondsKeepTenthsOfSecondsAndThreeDigitDegrees()
+        Dim c As New C_CoordWGS84("48 12 3,2", "151°12’30,25""")
+        Assert.Equal(48.2008889, CDbl(c.Latitude), 6)
+        Assert.Equal(151.2084028, CDbl(c.Longitude), 6)
+    End Sub
 End Class

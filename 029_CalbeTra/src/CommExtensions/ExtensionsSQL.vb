@@ -208,7 +208,7 @@ Namespace CommExtensions
                 Return CStr(Convert.ToBoolean(objValue))
             End If
             If TypeOf objValue Is String Then
-                Return ToSQL(objValue.ToString())
+                Return objValue.ToString()
             End If
             Return Nothing
         End Function
