@@ -80,7 +80,7 @@ Public Class ucPDF
             Close_DP()
         End Sub
 
-        Private Sub Close_DP()
+        Public Sub Close_DP()
             If _dp IsNot Nothing Then _dp.CloseDocument()
             If PdfName = "" Then
                 If objFile IsNot Nothing Then
@@ -191,7 +191,7 @@ Public Class ucPDF
             Panel2.Controls.Add(_ucanota)
             bsiSignet.Visibility = IIf(bolsignature, BarItemVisibility.Always, BarItemVisibility.Never)
         End With
-        DokProc.Save()
+        DokProc.Close_DP()
 
         Return True
     End Function
@@ -462,6 +462,6 @@ Public Class ucPDF
         ucpdfAttachment.lbFileAttachments.DataSource = form.Document.FileAttachments
         ucpdfAttachment.lbFileAttachments.DisplayMember = "FileName"
         form = Nothing
-        DokProc.Save()
+        DokProc.Close_DP()
     End Sub
 End Class

@@ -92,7 +92,7 @@ Public Class ucPDF
             End With
             ' Closes the processor and loads the file into the viewer. Until this runs, the viewer
             ' shows nothing.
-            DokProc.Save()
+            DokProc.Close_DP()
 
             res = True
         End If
@@ -440,9 +440,9 @@ Public Class ucPDF
         CType(Panel2.Controls.Item("ucPDF_Attachment"), ucPDF_Attachment).lbFileAttachments.DataSource = dp.Document.FileAttachments
         CType(Panel2.Controls.Item("ucPDF_Attachment"), ucPDF_Attachment).lbFileAttachments.DisplayMember = "FileName"
         dp = Nothing
-        ' Nothing has changed here, but Save closes the processor and reloads the viewer that
-        ' OpenDP closed.
-        DokProc.Save()
+        ' Nothing has changed here, so nothing is saved: Close_DP closes the processor and
+        ' reloads the viewer that OpenDP closed.
+        DokProc.Close_DP()
     End Sub
 
     ''' <summary>
@@ -461,7 +461,7 @@ Public Class ucPDF
         ''' <summary>
         ''' Closes the viewer's document before loading the file into a new processor, so the file
         ''' can be rewritten. The scroll position is kept for Close_DP to restore. Every caller must
-        ''' end with Save, or the viewer stays empty.
+        ''' end with Save or Close_DP, or the viewer stays empty.
         ''' </summary>
         Public Function OpenDP() As PdfDocumentProcessor
             horizontalPosition = PdfViewer.HorizontalScrollPosition
@@ -538,10 +538,10 @@ Public Class ucPDF
         End Sub
 
         ''' <summary>
-        ''' Reloading the viewer from the saved file is what shows the change. Restoring the scroll
+        ''' Reloading the viewer from the file is what shows a saved change. Restoring the scroll
         ''' position afterwards keeps the user at the same spot.
         ''' </summary>
-        Private Sub Close_DP()
+        Public Sub Close_DP()
             documentPocessor.CloseDocument()
             PdfViewer.LoadDocument(PdfName)
             PdfViewer.HorizontalScrollPosition = horizontalPosition
