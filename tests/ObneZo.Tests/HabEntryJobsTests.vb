@@ -106,12 +106,7 @@ Public Class HabEntryJobsTests
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         ' The list opened with the node's Bearbeiten; NH booking on its entries' page, the shares confirmed, the old NH entries deleted.
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
-                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
-                           End Sub
-        t.Start()
+        Dim t = ConfirmingNHShares()
         Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
             Sub(f)
                 Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
@@ -139,12 +134,7 @@ Public Class HabEntryJobsTests
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
         ' NH booking on the entries' page, the shares confirmed, the new NH entries added.
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
-                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
-                           End Sub
-        t.Start()
+        Dim t = ConfirmingNHShares()
         Dim failure = InMain(Of Global.ObneZo.F_Holz)(Sub(main) Global.ObneZo.C_Main_TreeView.tsb_Bearbeiten(main, "HAB", 1, False),
             Sub(f)
                 Dim xtc = Field(Of DevExpress.XtraTab.XtraTabControl)(f, "xtcMain")
@@ -169,12 +159,7 @@ Public Class HabEntryJobsTests
                        "UPDATE T_ME SET FM = 0"}
             DorlaVex.C_Data.ExecuteSQL(q)
         Next
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
-                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
-                           End Sub
-        t.Start()
+        Dim t = ConfirmingNHShares()
         Assert.ThrowsAny(Of Exception)(Function() Global.ObneZo.c_hab.OnNHholzBuchen_ItemClick(1, 1))
         ' The unit marked, the booking done again.
         DorlaVex.C_Data.ExecuteSQL("UPDATE T_ME SET FM = 1")
@@ -193,6 +178,17 @@ Public Class HabEntryJobsTests
             If e.Effect <> DragDropEffects.None Then GetType(Control).GetMethod("OnDragDrop", flags).Invoke(grid, {e})
         End Using
     End Sub
+
+    ''' <summary>Confirms the NH shares dialog whenever it is shown, until the returned timer is disposed.</summary>
+    Private Shared Function ConfirmingNHShares() As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of Global.ObneZo.F_HAB_NHholz)().FirstOrDefault(Function(x) x.Visible)
+                               If d IsNot Nothing Then Field(Of DevExpress.XtraBars.BarButtonItem)(d, "bbiOK").PerformClick()
+                           End Sub
+        t.Start()
+        Return t
+    End Function
 
     ''' <summary>Entry 1 of list 1; its forest owner holds certificates W-1 (not permitted) and W-2, its buyer K-1.</summary>
     Private Shared Sub SeedEntryWithCertificates()
